@@ -1,0 +1,56 @@
+Partial Class FRMPLN04
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tstMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAceptar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tstSalir1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlMsg As System.Windows.Forms.Panel
+    Friend WithEvents picMensajes As System.Windows.Forms.PictureBox
+    Friend WithEvents lblMensajes As System.Windows.Forms.Label
+    Friend WithEvents dgvPedidos As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvDetalles As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvDetallesNP As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtLinea As System.Windows.Forms.TextBox
+    Friend WithEvents BW As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Txtserie As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents dtpFechaEnt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents txtFolio As System.Windows.Forms.TextBox
+    Friend WithEvents cbSelectTodos As System.Windows.Forms.CheckBox
+    Friend WithEvents Folio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Fecha As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Cliente As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Agrega As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents tsbNuevo As ToolStripButton
+    Friend WithEvents tsbAgrupar As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents cmdF3Produccion As Button
+    Friend WithEvents cidmovim01 As DataGridViewTextBoxColumn
+    Friend WithEvents ciddocum01_1 As DataGridViewTextBoxColumn
+    Friend WithEvents Codigo1 As DataGridViewTextBoxColumn
+    Friend WithEvents Nombre1 As DataGridViewTextBoxColumn
+    Friend WithEvents Unidades As DataGridViewTextBoxColumn
+    Friend WithEvents Clientes As DataGridViewTextBoxColumn
+    Friend WithEvents tsbCancelar As ToolStripButton
+    Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+End Class

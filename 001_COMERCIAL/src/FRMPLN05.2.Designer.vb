@@ -1,0 +1,55 @@
+Partial Class FRMPLN05
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgvDetalles As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvAgrupado As System.Windows.Forms.DataGridView
+    Friend WithEvents pnlMsg As System.Windows.Forms.Panel
+    Friend WithEvents picMensajes As System.Windows.Forms.PictureBox
+    Friend WithEvents lblMensajes As System.Windows.Forms.Label
+    Friend WithEvents tstMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAceptar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparatorOpciones As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbEditar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancelar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tstSalir1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents dgvPedidos As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents chbProductos As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents BW As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents cmdF3Produccion As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents dtpFechaEnt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents txtFolio As System.Windows.Forms.TextBox
+    Friend WithEvents dgvComponentes As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn19 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents àrdenesAgrupadas As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CodigoAgrupado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NombreAgrupado As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Merges with the designer partial class, whose InitializeComponent builds every control.
+''' </summary>
+Public Class FrmAlm04
+
+End Class

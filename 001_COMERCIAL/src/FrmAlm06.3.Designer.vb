@@ -1,0 +1,50 @@
+Partial Class FrmAlm06
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cCantidadM As DataGridViewTextBoxColumn
+    Friend WithEvents cIdCapaM As DataGridViewTextBoxColumn
+    Friend WithEvents cFolioM As DataGridViewTextBoxColumn
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents lblTitCapa As Label
+    Friend WithEvents ToolStrip4 As ToolStrip
+    Friend WithEvents tsbAceptaMult As ToolStripButton
+    Friend WithEvents tsbCancelarMult As ToolStripButton
+    Friend WithEvents ToolStripButton7 As ToolStripButton
+    Friend WithEvents Label22 As Label
+    Friend WithEvents pnlCapasMulti As Panel
+    Friend WithEvents DataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+    Friend WithEvents cAlmacen As DataGridViewComboBoxColumn
+    Friend WithEvents cExisten As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+    Friend WithEvents cidProd As DataGridViewTextBoxColumn
+    Friend WithEvents idOrdProd As DataGridViewTextBoxColumn
+    Friend WithEvents TipoD As DataGridViewTextBoxColumn
+    Friend WithEvents Label8 As Label
+    Friend WithEvents pnlMovCapas As Panel
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents lblCapaSupr As Label
+    Friend WithEvents lblCapa As Label
+    Friend WithEvents ToolStrip2 As ToolStrip
+    Friend WithEvents tsbAceptaLote As ToolStripButton
+    Friend WithEvents tsbCancelaLote As ToolStripButton
+    Friend WithEvents tsbAgregaCapa As ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents cmbAduana As ComboBox
+    Friend WithEvents dtpFechaProd As DateTimePicker
+    Friend WithEvents dgvCapas As DataGridView
+    Friend WithEvents C01 As DataGridViewTextBoxColumn
+    Friend WithEvents C02 As DataGridViewTextBoxColumn
+    Friend WithEvents C03 As DataGridViewTextBoxColumn
+    Friend WithEvents C04 As DataGridViewTextBoxColumn
+    Friend WithEvents C05 As DataGridViewTextBoxColumn
+    Friend WithEvents cIdCapa As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,55 @@
+Partial Class FrmAlm06
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlMsg As Panel
+    Friend WithEvents PicMsg As PictureBox
+    Friend WithEvents LblInfo As Label
+    Friend WithEvents grbDocto As GroupBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents dtpFecha As DateTimePicker
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtDesConcep As TextBox
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents txtCodConcep As TextBox
+    Friend WithEvents pnlMenu As Panel
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents tsbNuevo As ToolStripButton
+    Friend WithEvents tsbGuardar As ToolStripButton
+    Friend WithEvents ToolStripButton1 As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsbSalir As ToolStripButton
+    Friend WithEvents grbProrra As GroupBox
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents lblMatPri As Label
+    Friend WithEvents dgvDistribucion As DataGridView
+    Friend WithEvents PnlRango As Panel
+    Private WithEvents grb03 As GroupBox
+    Friend WithEvents dgvDestino As DataGridView
+    Friend WithEvents dgvFuente As DataGridView
+    Friend WithEvents btnRegresaTodo As Button
+    Friend WithEvents btnRegresaUno As Button
+    Friend WithEvents btnAgregaTodo As Button
+    Friend WithEvents btnAgregaUno As Button
+    Private WithEvents grb02 As GroupBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents dtpFechaF As DateTimePicker
+    Friend WithEvents dtpFechaI As DateTimePicker
+    Private WithEvents grb01 As GroupBox
+    Friend WithEvents cmbFolioFin As ComboBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents cmbFolioInicio As ComboBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Panel13 As Panel
+    Friend WithEvents Label47 As Label
+    Friend WithEvents ToolStrip6 As ToolStrip
+    Friend WithEvents tsbAceptarMovEnl As ToolStripButton
+    Friend WithEvents tsbCancelarMovEnl As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label2 As Label
+End Class

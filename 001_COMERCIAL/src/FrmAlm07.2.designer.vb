@@ -1,0 +1,56 @@
+Partial Class FrmAlm07
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PnlRango As System.Windows.Forms.Panel
+    Private WithEvents Panel32 As System.Windows.Forms.Panel
+    Friend WithEvents rdbLibre As System.Windows.Forms.RadioButton
+    Private WithEvents Panel31 As System.Windows.Forms.Panel
+    Friend WithEvents rdbFecha As System.Windows.Forms.RadioButton
+    Private WithEvents Panel30 As System.Windows.Forms.Panel
+    Friend WithEvents rdbFolio As System.Windows.Forms.RadioButton
+    Private WithEvents grb03 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvDestino As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvFuente As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnRegresaTodo As System.Windows.Forms.Button
+    Friend WithEvents btnRegresaUno As System.Windows.Forms.Button
+    Friend WithEvents btnAgregaTodo As System.Windows.Forms.Button
+    Friend WithEvents btnAgregaUno As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dgvMateriaPrima As System.Windows.Forms.DataGridView
+    Private WithEvents grb02 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents dtpFechaF As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpFechaI As System.Windows.Forms.DateTimePicker
+    Private WithEvents grb01 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbFolioFin As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cmbFolioInicio As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents Label47 As Label
+    Friend WithEvents ToolStrip6 As ToolStrip
+    Friend WithEvents tsbAceptarMovEnl As ToolStripButton
+    Friend WithEvents tsbCancelarMovEnl As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents grbProrra As GroupBox
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents lblMatPri As Label
+    Friend WithEvents pnlMsg As Panel
+    Friend WithEvents PicMsg As PictureBox
+    Friend WithEvents LblInfo As Label
+    Friend WithEvents pnlMenu As Panel
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents tsbNuevo As ToolStripButton
+    Friend WithEvents tsbGuardar As ToolStripButton
+    Friend WithEvents tsbEliminar As ToolStripButton
+    Friend WithEvents tsbBuscar As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsbSalir As ToolStripButton
+End Class

@@ -1,0 +1,51 @@
+Partial Class FrmAmp01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtSeriePla As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents pnlDevLotes As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents lblDevCapas As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAceptarDevLotes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancelarDevLotes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbAgregarDevLotes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbAduanaDev As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpFechaDev As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dgvDevCapas As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn37 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn38 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn39 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn40 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn41 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn42 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn43 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn44 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn45 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn46 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn47 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cSerie As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cSelec As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn36 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn35 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents ccosto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cfolioDoc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn48 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn49 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnPlanea As System.Windows.Forms.Button
+    Friend WithEvents cCodigo As AdvancedDataGridView.TreeGridColumn
+    Friend WithEvents cDescrip As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cConsumo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cEntrega As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents pnlSeguimiento As System.Windows.Forms.Panel
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TreeGridView1 As AdvancedDataGridView.TreeGridView
+    Friend WithEvents cCodigo1 As AdvancedDataGridView.TreeGridColumn
+    Friend WithEvents cDescrip1 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

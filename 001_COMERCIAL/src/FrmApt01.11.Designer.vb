@@ -1,0 +1,55 @@
+Partial Class FrmApt01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgvSeries As System.Windows.Forms.DataGridView
+    Friend WithEvents pnlGenMasi As System.Windows.Forms.Panel
+    Friend WithEvents Panel23 As System.Windows.Forms.Panel
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip7 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtSerieIni As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtCanSerie As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mktAlmacen As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents btnAlmacen As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TxtAlm As System.Windows.Forms.TextBox
+    Friend WithEvents pnlSubProd As System.Windows.Forms.Panel
+    Friend WithEvents Panel24 As System.Windows.Forms.Panel
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip8 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton15 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvSubProd As System.Windows.Forms.DataGridView
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtObservDoc As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnid1 As System.Windows.Forms.Label
+    Friend WithEvents lblUnid2 As System.Windows.Forms.Label
+    Friend WithEvents lblUnid3 As System.Windows.Forms.Label
+    Friend WithEvents txtSerieDoc As System.Windows.Forms.TextBox
+    Friend WithEvents lblSerie As System.Windows.Forms.Label
+    Friend WithEvents Panel21 As System.Windows.Forms.Panel
+    Friend WithEvents txtDesConcep As System.Windows.Forms.TextBox
+    Friend WithEvents Panel25 As System.Windows.Forms.Panel
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents txtCodConcep As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents C01 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cLoteProd As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cLoteComer As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C02 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C03 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C04 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents C05 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

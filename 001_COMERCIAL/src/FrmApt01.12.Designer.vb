@@ -1,0 +1,55 @@
+Partial Class FrmApt01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel26 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvCapasDev As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel28 As System.Windows.Forms.Panel
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents pnlMovCapasDev As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip9 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAceptarDev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancelarDev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton17 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents pnlSeriesDev As System.Windows.Forms.Panel
+    Friend WithEvents Panel29 As System.Windows.Forms.Panel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip10 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAceptarSerieDev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancelarSerieDev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbAgregarSerie As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSelecTodo As System.Windows.Forms.Button
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtCantidadSerie As System.Windows.Forms.TextBox
+    Friend WithEvents dgvSeriesDev As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn45 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cSelec As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn46 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn47 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cfolioDoc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnSeguimiento As System.Windows.Forms.Button
+    Friend WithEvents pnlSeguimiento As System.Windows.Forms.Panel
+    Friend WithEvents TreeGridView1 As AdvancedDataGridView.TreeGridView
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents cCodigo As AdvancedDataGridView.TreeGridColumn
+    Friend WithEvents cDescrip As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cProd As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cEntrega As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cSaldo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents CIDMOVIMIENTO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LOTEOP As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LOTEPROD As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LOTECOM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents COSTO_LOTE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CFECHAFABRICACION As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CFECHACADUCIDAD As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CEXISTENCIA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CCANTIDAD As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

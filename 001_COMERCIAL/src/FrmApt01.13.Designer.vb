@@ -1,0 +1,53 @@
+Partial Class FrmApt01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CIDCAPA As DataGridViewTextBoxColumn
+    Friend WithEvents CFOLIO As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn44 As DataGridViewTextBoxColumn
+    Friend WithEvents Label34 As Label
+    Friend WithEvents cSubCod As DataGridViewTextBoxColumn
+    Friend WithEvents cSubProd As DataGridViewTextBoxColumn
+    Friend WithEvents cSubCos As DataGridViewTextBoxColumn
+    Friend WithEvents cSubCant As DataGridViewTextBoxColumn
+    Friend WithEvents cSubSel As DataGridViewImageColumn
+    Friend WithEvents cIdSel As DataGridViewTextBoxColumn
+    Friend WithEvents Label35 As Label
+    Friend WithEvents txtOrdProd As TextBox
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents pnlCapasMulti As Panel
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Panel9 As Panel
+    Friend WithEvents lblTitCapa As Label
+    Friend WithEvents ToolStrip11 As ToolStrip
+    Friend WithEvents ToolStripButton14 As ToolStripButton
+    Friend WithEvents ToolStripButton16 As ToolStripButton
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents btnMulti As Button
+    Friend WithEvents dgvCapaMulti As DataGridView
+    Friend WithEvents dtpFechaLote As DateTimePicker
+    Friend WithEvents tsbMasivoCarga As ToolStripButton
+    Friend WithEvents miniToolStrip As ToolStrip
+    Friend WithEvents tsbNuevo As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsbAgregar As ToolStripButton
+    Friend WithEvents tsbEliminar As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents tsbGuardar As ToolStripButton
+    Friend WithEvents tsbCerrarOp As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As ToolStripButton
+    Friend WithEvents tsbSalir As ToolStripButton
+    Friend WithEvents lblNombre As Label
+    Friend WithEvents txtPwd As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents tstMenu As ToolStrip
+    Friend WithEvents pnlAsignacionMasiva As Panel
+    Friend WithEvents Panel27 As Panel
+    Friend WithEvents Label37 As Label
+    Friend WithEvents ToolStrip12 As ToolStrip
+    Friend WithEvents ToolStripButton18 As ToolStripButton
+    Friend WithEvents ToolStripButton20 As ToolStripButton
+    Friend WithEvents GroupBox9 As GroupBox
+    Friend WithEvents Label42 As Label
+End Class

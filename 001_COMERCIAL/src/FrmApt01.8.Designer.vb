@@ -1,0 +1,52 @@
+Partial Class FrmApt01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlMsg As System.Windows.Forms.Panel
+    Friend WithEvents PicMsg As System.Windows.Forms.PictureBox
+    Friend WithEvents LblInfo As System.Windows.Forms.Label
+    Friend WithEvents grbEncabezado As System.Windows.Forms.GroupBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents TxtProd As System.Windows.Forms.TextBox
+    Friend WithEvents TxtTipo As System.Windows.Forms.TextBox
+    Friend WithEvents grbDetalle As System.Windows.Forms.GroupBox
+    Friend WithEvents DgvEntradas As System.Windows.Forms.DataGridView
+    Friend WithEvents btnConcepto As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtFecha As System.Windows.Forms.TextBox
+    Friend WithEvents btnProd As System.Windows.Forms.Button
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents MaskedTextBox1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MkTCant As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents btnOrden As System.Windows.Forms.Button
+    Friend WithEvents bgwMovimientos As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents txtExis As TextBox
+    Friend WithEvents lblExis As Label
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents lblLote As Label
+    Friend WithEvents txtLote As TextBox
+    Friend WithEvents txtCant As TextBox
+    Friend WithEvents txtOrdP As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents CmbOrdPro As ComboBox
+    Friend WithEvents Button1 As Button
+    Friend WithEvents PnlMovAuto As Panel
+    Friend WithEvents Panel17 As Panel
+    Friend WithEvents Label47 As Label
+    Friend WithEvents ToolStrip6 As ToolStrip
+    Friend WithEvents tsbAceptarMovEnl As ToolStripButton
+    Friend WithEvents tsbCancelarMovEnl As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+End Class

@@ -1,0 +1,102 @@
+Imports Librerias.ProyectoInventarios
+
+Partial Public Class FrmCng01
+    Inherits System.Windows.Forms.Form
+
+    Private Sub FRMCNG01_HandleDestroyed(sender As Object, e As System.EventArgs)
+        Dim RutaEmp As String = FrmPrincipal.PRutaEmpresa
+        Dim BD As String
+        Dim Dif As Integer
+
+        Dim autoproces As Integer
+        Dim valor As Integer
+        Dim modn As Integer
+
+        If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
+                'Establecemos la ruta completa con el nombre de la emp. CompacW
+                BD = "CompacWAdmin"
+            Else
+                BD = OdbConnection.sBaseDatos
+            End If
+        Else
+            'Establecemos la ruta completa con el nombre de la empresa AdminPAQ
+            BD = Mid(RutaEmp, 1, RutaEmp.LastIndexOf("\"))
+        End If
+        '' ''Se reconstituye el parámetro de conexión
+        OdbConnection.CreaConnection(BD, OdbConnection.sTipoSistema)
+
+        ' This read runs against the database chosen above. The connection is switched back to the
+        ' company path right after, before the next read.
+        autoproces = ICLSDevuelveDts.DevuelveValor("autoproces", "tbl00001tk", "WHERE iduser=" & FrmPrincipal.Usuario, "I")
+
+        ' Restores the company connection, because tblconfiguraciontk is read from the company
+        ' database and not from BD.
+        OdbConnection.CreaConnection(RutaEmp, OdbConnection.sTipoSistema)
+
+        valor = ICLSDevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=110 and ident=24", "I")
+        ' Mod by zero throws DivideByZeroException, so the stored value must not be 0. The divisor
+        ' is always valor times -101, so its sign is opposite to valor's.
+        modn = valor * -101
+        ' VB Mod takes the sign of the dividend. For example, autoproces = 5 and valor = 2 give
+        ' modn = -202, so Dif = 5 and the option is disabled.
+        Dif = autoproces Mod modn
+
+        If Dif < valor Then
+            FrmPrincipal.M41003.Enabled = True
+        Else
+            FrmPrincipal.M41003.Enabled = False
+        End If
+
+        BackgroundWorker1.Dispose()
+        BackgroundWorker2.Dispose()
+
+        Me.Dispose()
+    End Sub
+
+    Private Sub FRMCNG01_Load(sender As Object, e As System.EventArgs)
+        rutactual = FrmPrincipal.PRutaEmpresa
+
+        'eliminamos el tabpage de Almacenes
+        Dim pagina As TabPage = CType(TabControl1.TabPages("tbpControlMails"), TabPage)
+        Dim pagina1 As TabPage = CType(TabControl1.TabPages("tbpAlmacenes"), TabPage)
+
+        TabControl1.TabPages.Remove(TabControl1.TabPages("tbpControlMails"))
+        TabControl1.TabPages.Remove(TabControl1.TabPages("tbpAlmacenes"))
+
+        If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
+                'Id la ruta de la empresa Compac
+                rutatemp = "CompacWAdmin"
+            Else
+                'De ser cualquiera de las versiones independientes
+                rutatemp = rutactual
+            End If
+        Else
+            ' Same parent-folder rule as when the form closes: a path without a backslash throws
+            ' here.
+            rutatemp = Mid(rutactual, 1, rutactual.LastIndexOf("\"))
+        End If
+        ' The connection uses the full company path, not rutatemp.
+        OdbConnection.CreaConnection(rutactual, OdbConnection.sTipoSistema)
+
+        ICLSConfiguraControl.InicializaForm(Me, "Control de Procesos")
+        proceso = 10
+        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 1)
+        ' Controls stay locked while the worker loads data.
+        ICLSLlenaControl.BloqueaControl(Me, True)
+        ' RunWorkerAsync throws if the worker is already busy.
+        BackgroundWorker1.RunWorkerAsync()
+    End Sub
+
+    Private Sub BackgroundWorker1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        ' Set before any loader runs.
+        datCargados = 10
+
+        CargarMensajesEdoPedidos()
+        CargarMensajes()
+        CargarUsuarios()
+        CargarProcesos()
+    End Sub
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmCng01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlMsg As Panel
+    Friend WithEvents picMensajes As PictureBox
+    Friend WithEvents lblMensajes As Label
+    Friend WithEvents pnlMenu As Panel
+    Friend WithEvents tstMenu As ToolStrip
+    Friend WithEvents tstGuardar As ToolStripButton
+    Friend WithEvents tstSalir As ToolStripButton
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker2 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker3 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents NuevoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents PnlProceso As Panel
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents txtClave As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtDescrip As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Panel17 As Panel
+    Friend WithEvents ToolStrip6 As ToolStrip
+    Friend WithEvents tsbAceptarMovEnl As ToolStripButton
+    Friend WithEvents tsbCancelarMovEnl As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripButton13 As ToolStripButton
+    Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents Label9 As Label
+    Friend WithEvents dgvAutorUsuarios As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+    Friend WithEvents dgvAutorProcesos As DataGridView
+    Friend WithEvents descrip As DataGridViewTextBoxColumn
+    Friend WithEvents autoproces As DataGridViewCheckBoxColumn
+    Friend WithEvents cIdent As DataGridViewTextBoxColumn
+    Friend WithEvents tbpAlmacenes As TabPage
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents Label7 As Label
+    Friend WithEvents dgvSubopera As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+    Friend WithEvents pnlMSN As Panel
+    Friend WithEvents txtFirma As TextBox
+    Friend WithEvents txtMSN As TextBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmCos08
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblMatPri As System.Windows.Forms.Label
+    Friend WithEvents tsbAgregar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PnlRango As System.Windows.Forms.Panel
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip6 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAceptarMovEnl As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancelarMovEnl As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents stackPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Private WithEvents grb01 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdbFolio As System.Windows.Forms.RadioButton
+    Private WithEvents Panel30 As System.Windows.Forms.Panel
+    Private WithEvents ptbOpc1 As System.Windows.Forms.PictureBox
+    Private WithEvents grb02 As System.Windows.Forms.GroupBox
+    Private WithEvents Panel31 As System.Windows.Forms.Panel
+    Private WithEvents ptbOpc2 As System.Windows.Forms.PictureBox
+    Private WithEvents grb03 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdbLibre As System.Windows.Forms.RadioButton
+    Private WithEvents Panel32 As System.Windows.Forms.Panel
+    Private WithEvents ptbOpc3 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmbFolioInicio As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents cmbFolioFin As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents dtpFechaF As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpFechaI As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnRegresaTodo As System.Windows.Forms.Button
+    Friend WithEvents btnRegresaUno As System.Windows.Forms.Button
+    Friend WithEvents btnAgregaTodo As System.Windows.Forms.Button
+    Friend WithEvents btnAgregaUno As System.Windows.Forms.Button
+    Friend WithEvents rdbFecha As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvDestino As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvFuente As System.Windows.Forms.DataGridView
+End Class

@@ -1,0 +1,55 @@
+Partial Class FrmCos12
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlMsg As System.Windows.Forms.Panel
+    Friend WithEvents PicMsg As System.Windows.Forms.PictureBox
+    Friend WithEvents LblInfo As System.Windows.Forms.Label
+    Friend WithEvents pnlMenu As System.Windows.Forms.Panel
+    Friend WithEvents tsMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbGenerar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSalir As System.Windows.Forms.ToolStripButton
+    Private WithEvents grb01 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbMes As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents dgvValorClasif As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn46 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn47 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn48 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cIdValorClas As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents idSelec As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents idVal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents pcbProceso As System.Windows.Forms.PictureBox
+    Friend WithEvents pnlMP As System.Windows.Forms.Panel
+    Friend WithEvents Panel29 As System.Windows.Forms.Panel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip10 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAceptarSerieDev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancelarSerieDev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbAgregarSerie As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvMp As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents pnlTransac As System.Windows.Forms.Panel
+    Friend WithEvents prbProceso As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label1 As Label
+    Friend WithEvents nudAnio As NumericUpDown
+    Friend WithEvents bgwProgress As System.ComponentModel.BackgroundWorker
+    Friend WithEvents prbDetalle As System.Windows.Forms.ProgressBar
+    Friend WithEvents pnlDistri As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label3 As Label
+    Friend WithEvents ToolStrip1 As ToolStrip
+End Class

@@ -1,0 +1,49 @@
+Partial Class FrmCos12
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents dgvProrrateo As System.Windows.Forms.DataGridView
+    Friend WithEvents cMP01 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cMP02 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cMP03 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cCostoTotal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cMP04 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cMP05 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cMP06 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cIdMovi As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents idDocumento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cFolio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn15 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn16 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn17 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn18 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn19 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn20 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn21 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn22 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn23 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn24 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn25 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn45 As DataGridViewTextBoxColumn
+    Friend WithEvents cSelec As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents cIdProd As DataGridViewTextBoxColumn
+    Friend WithEvents cIdValorClasif As DataGridViewTextBoxColumn
+    Friend WithEvents lblClasif As Label
+    Friend WithEvents chkLisClasif As CheckedListBox
+    Friend WithEvents dgvServicios As DataGridView
+    Friend WithEvents ToolStripButton4 As ToolStripButton
+    Friend WithEvents rdbInventario As RadioButton
+    Friend WithEvents rdbKardex As RadioButton
+    Friend WithEvents DataGridViewTextBoxColumn31 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+    Friend WithEvents cExist As DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
+    Friend WithEvents cSelecion As DataGridViewTextBoxColumn
+    Friend WithEvents CImporte As DataGridViewTextBoxColumn
+End Class

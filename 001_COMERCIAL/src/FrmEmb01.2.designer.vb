@@ -1,0 +1,51 @@
+Partial Class FrmEmb01
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents tstAgregar As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents TstSalir As ToolStripButton
+    Friend WithEvents pnlMsg As Panel
+    Friend WithEvents picMsg As PictureBox
+    Friend WithEvents LblInfo As Label
+    Friend WithEvents tstElimina As ToolStripButton
+    Friend WithEvents tstLiberar As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents tstActualizar As ToolStripButton
+    Friend WithEvents tstaceptar As ToolStripButton
+    Friend WithEvents tstNuevo As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tstImprimir As ToolStripSplitButton
+    Friend WithEvents ImprimirToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImprimirTodoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TbCEmb As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents Label13 As Label
+    Friend WithEvents grb02 As GroupBox
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents txtBusca As TextBox
+    Friend WithEvents dgvDocumento As DataGridView
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents Label9 As Label
+    Friend WithEvents grb03 As GroupBox
+    Friend WithEvents DgvDetalle As DataGridView
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Label4 As Label
+    Friend WithEvents grb05 As GroupBox
+    Friend WithEvents txtFormaEmp As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents txtObserv As TextBox
+    Friend WithEvents txtCantidad As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents txtPiezaEmp As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents grb04 As GroupBox
+    Friend WithEvents txtEstatus As TextBox
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents grb01 As GroupBox
+    Friend WithEvents btnVerEmbarques As Button
+    Friend WithEvents Label16 As Label
+End Class

@@ -1,0 +1,55 @@
+Partial Class FrmGen05
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgvReporte As DataGridView
+    Friend WithEvents dtpFFecha As DateTimePicker
+    Friend WithEvents rdoFTesoreria As RadioButton
+    Friend WithEvents rdoFEmbarques As RadioButton
+    Friend WithEvents rdoFPlaneacion As RadioButton
+    Friend WithEvents rdoFVentas As RadioButton
+    Friend WithEvents Label7 As Label
+    Friend WithEvents pnlMenu As Panel
+    Friend WithEvents tstMenu As ToolStrip
+    Friend WithEvents tstConsultar As ToolStripButton
+    Friend WithEvents tstExportar As ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents tstSalir As ToolStripButton
+    Friend WithEvents pnlMsg As Panel
+    Friend WithEvents picMensajes As PictureBox
+    Friend WithEvents lblMensajes As Label
+    Friend WithEvents BackgroundWorker1 As ComponentModel.BackgroundWorker
+    Friend WithEvents dgvRepFolio As DataGridView
+    Friend WithEvents BackgroundWorker2 As ComponentModel.BackgroundWorker
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents rbDA As RadioButton
+    Friend WithEvents rbNF As RadioButton
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtdepto As TextBox
+    Friend WithEvents Panel9 As Panel
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtEdoA As TextBox
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents MTBM As MaskedTextBox
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents MTBE As MaskedTextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Panel15 As Panel
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtUS As TextBox
+    Friend WithEvents txtUP As TextBox
+    Friend WithEvents txtUE As TextBox
+    Friend WithEvents Panel19 As Panel
+    Friend WithEvents Panel18 As Panel
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Panel16 As Panel
+    Friend WithEvents Panel14 As Panel
+    Friend WithEvents txtFFolio As TextBox
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label2 As Label
+    Friend WithEvents DataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As DataGridViewTextBoxColumn
+End Class

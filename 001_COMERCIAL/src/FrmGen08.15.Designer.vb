@@ -1,0 +1,57 @@
+Partial Class FrmGen08
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkEstrucMismoProd As System.Windows.Forms.CheckBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents chkLoteProd As System.Windows.Forms.CheckBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents chkActPermisos As System.Windows.Forms.CheckBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Panel48 As System.Windows.Forms.Panel
+    Friend WithEvents txtDiaExpira As System.Windows.Forms.TextBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Panel50 As System.Windows.Forms.Panel
+    Friend WithEvents txtPorcentaje As System.Windows.Forms.TextBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Iclave As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Idescrip As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Iident As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cSelec1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents cSelec2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvValorClasif As System.Windows.Forms.DataGridView
+    Friend WithEvents rdbClasif6 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbClasif5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbClasif4 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbClasif3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbClasif2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbClasif1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel51 As System.Windows.Forms.Panel
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents chkAlmEstruc As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridViewTextBoxColumn46 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn47 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn48 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cIdValorClas As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cSelecion As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents cValSelec As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents chkCompras As System.Windows.Forms.CheckBox
+    Friend WithEvents chkNombreEstruc As System.Windows.Forms.CheckBox
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents chkListaMat As System.Windows.Forms.CheckBox
+    Private WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvUsuarios As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn50 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn4 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn53 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents iduser As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents Panel53 As System.Windows.Forms.Panel
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Private WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents chkFormulas As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents chkMermaEstr As System.Windows.Forms.CheckBox
+End Class

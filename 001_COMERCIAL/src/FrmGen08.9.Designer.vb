@@ -1,0 +1,57 @@
+Partial Class FrmGen08
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents grb08 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvPedidos As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn28 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn29 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn30 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents cSel As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cIdent As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents Panel45 As System.Windows.Forms.Panel
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Private WithEvents ptbOpc8 As System.Windows.Forms.PictureBox
+    Private WithEvents grb09 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvEntregas As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn32 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn33 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn34 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn37 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents Panel46 As System.Windows.Forms.Panel
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Private WithEvents ptbOpc9 As System.Windows.Forms.PictureBox
+    Private WithEvents grb10 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvConsumos As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn38 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn39 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn2 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn40 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn41 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents Panel49 As System.Windows.Forms.Panel
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Private WithEvents ptbOpc10 As System.Windows.Forms.PictureBox
+    Private WithEvents grb11 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvDevoluciones As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn42 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn43 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn3 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn44 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn45 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents Panel47 As System.Windows.Forms.Panel
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Private WithEvents ptbOpc11 As System.Windows.Forms.PictureBox
+    Private WithEvents grb12 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Panel64 As System.Windows.Forms.Panel
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Panel68 As System.Windows.Forms.Panel
+    Friend WithEvents txtDesAlmSal As System.Windows.Forms.TextBox
+    Friend WithEvents Panel69 As System.Windows.Forms.Panel
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents txtCodAlmSal As System.Windows.Forms.TextBox
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Panel65 As System.Windows.Forms.Panel
+    Friend WithEvents txtDesConcepSal As System.Windows.Forms.TextBox
+End Class

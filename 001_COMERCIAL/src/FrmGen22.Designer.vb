@@ -1,0 +1,54 @@
+Partial Class FrmGen22
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grbEncabezado As System.Windows.Forms.GroupBox
+    Friend WithEvents txtNomOpe As System.Windows.Forms.TextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents btnOperacion As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtCodOpe As System.Windows.Forms.TextBox
+    Friend WithEvents txtNomOper As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBox1 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents btnProducto As Button
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtCodOper As TextBox
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtFolio As TextBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents tstMenu As ToolStrip
+    Friend WithEvents tsbNuevo As ToolStripButton
+    Friend WithEvents tsbAgregar As ToolStripButton
+    Friend WithEvents tsbGuardar As ToolStripButton
+    Friend WithEvents tsbEliminar As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsbSalir As ToolStripButton
+    Friend WithEvents ToolStripButton1 As ToolStripButton
+    Friend WithEvents pnlMsg As Panel
+    Friend WithEvents PicMsg As PictureBox
+    Friend WithEvents LblInfo As Label
+    Friend WithEvents txtCodPrin As TextBox
+    Friend WithEvents dtpfechaMov As DateTimePicker
+    Friend WithEvents Label78 As Label
+    Friend WithEvents ToolStripButton2 As ToolStripButton
+    Friend WithEvents tsbGrabar As ToolStripButton
+    Friend WithEvents ToolStripButton4 As ToolStripButton
+    Friend WithEvents Label8 As Label
+    Friend WithEvents cmbProceso As ComboBox
+    Friend WithEvents Button2 As Button
+    Friend WithEvents txtMinComida As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtMinJornadas As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txtPorcenProd As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents dgvAsignacion As DataGridView
+    Friend WithEvents Label7 As Label
+End Class

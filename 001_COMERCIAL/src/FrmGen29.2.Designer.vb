@@ -1,0 +1,52 @@
+Partial Class FrmGen29
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ChartEstadisticas As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents pnlMenu As System.Windows.Forms.Panel
+    Friend WithEvents cmbMes As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents nudAnio As System.Windows.Forms.NumericUpDown
+    Friend WithEvents rdoEstatus As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoConsumos As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoEntregas As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoPorcentaje As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlFiltro As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip7 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbaceptar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancela As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtOrdIni As System.Windows.Forms.TextBox
+    Friend WithEvents rdbOrdProd As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnProcFin As System.Windows.Forms.Button
+    Friend WithEvents txtProcFin As System.Windows.Forms.TextBox
+    Friend WithEvents btnProcIni As System.Windows.Forms.Button
+    Friend WithEvents rdbProc As System.Windows.Forms.RadioButton
+    Friend WithEvents txtProcIni As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnProdFin As System.Windows.Forms.Button
+    Friend WithEvents txtProdFin As System.Windows.Forms.TextBox
+    Friend WithEvents btnProdIni As System.Windows.Forms.Button
+    Friend WithEvents rdbProd As System.Windows.Forms.RadioButton
+    Friend WithEvents txtProdIni As System.Windows.Forms.TextBox
+    Friend WithEvents btnOrdFin As System.Windows.Forms.Button
+    Friend WithEvents txtOrdFin As System.Windows.Forms.TextBox
+    Friend WithEvents btnOrdIni As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents nudAnio2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cmbMes2 As System.Windows.Forms.ComboBox
+    Friend WithEvents BindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents DtsReportes As COMERCIAL.DtsReportes
+    Friend WithEvents pnlGrafico As System.Windows.Forms.Panel
+    Friend WithEvents dgvGrafico As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvProceso As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,56 @@
+Partial Class FrmGen29_servicios
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents pnlMenuStrip As System.Windows.Forms.Panel
+    Friend WithEvents lblEstadoM As System.Windows.Forms.Label
+    Friend WithEvents tlsMenuServ As System.Windows.Forms.ToolStrip
+    Friend WithEvents tstNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tstguardar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tstEliminar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tstSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlOrden As System.Windows.Forms.Panel
+    Friend WithEvents lblOrd As System.Windows.Forms.Label
+    Friend WithEvents btnProd As System.Windows.Forms.Button
+    Friend WithEvents tstServOrd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tstServUnid As System.Windows.Forms.ToolStripButton
+    Friend WithEvents dgvServicios As System.Windows.Forms.DataGridView
+    Friend WithEvents pnlServicios As System.Windows.Forms.Panel
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents lblServicio As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tlbAceptar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlbCancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtUnidad As System.Windows.Forms.TextBox
+    Friend WithEvents Panel18 As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtCantidadServ As System.Windows.Forms.TextBox
+    Friend WithEvents txtIdProdServ As System.Windows.Forms.TextBox
+    Friend WithEvents Panel20 As System.Windows.Forms.Panel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtMonto As System.Windows.Forms.TextBox
+    Friend WithEvents Panel21 As System.Windows.Forms.Panel
+    Friend WithEvents Panel22 As System.Windows.Forms.Panel
+    Friend WithEvents Panel23 As System.Windows.Forms.Panel
+    Friend WithEvents btnConcepto As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents TxtUnidMed As System.Windows.Forms.TextBox
+    Friend WithEvents TxtDescrip As System.Windows.Forms.TextBox
+    Friend WithEvents txtCodMon As System.Windows.Forms.TextBox
+    Friend WithEvents rdbProduccion As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbComercial As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Public WithEvents txtOrden As System.Windows.Forms.TextBox
+    Friend WithEvents txtOrdenProd As System.Windows.Forms.TextBox
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,15 @@
+Imports Microsoft.VisualBasic.Compatibility.VB6
+Imports System.Data.OleDb
+
+Partial Public Class FrmGen29_servicios
+    Inherits System.Windows.Forms.Form
+
+#Region "Eventos"
+    Private Sub txtUnidad_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtUnidad.KeyPress
+        ' Passing the event args lets the shared helper decide whether each keystroke reaches
+        ' txtUnidad.
+        Call ICLSLlenaControl.numeros(e, txtUnidad, 2, 1)
+    End Sub
+#End Region
+
+End Class

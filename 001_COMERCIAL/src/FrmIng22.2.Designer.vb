@@ -1,0 +1,54 @@
+Partial Class FrmIng22
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grbEncabezado As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtIdProd As System.Windows.Forms.TextBox
+    Friend WithEvents TxtIdDocto As System.Windows.Forms.TextBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents TxtPzaxBulto As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents TxtTotalProducir As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TxtCodigoProducto As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnFolio As System.Windows.Forms.Button
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents TxtNombreProducto As System.Windows.Forms.TextBox
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents TxtFolio As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TsbNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbEliminar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbCancelar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbGuardar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TsbSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlMsg As System.Windows.Forms.Panel
+    Friend WithEvents picMensajes As System.Windows.Forms.PictureBox
+    Friend WithEvents LblInfo As System.Windows.Forms.Label
+    Friend WithEvents grbDetalle As System.Windows.Forms.GroupBox
+    Friend WithEvents DgvCupones As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents txtTotalBultos As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmbColumnas As System.Windows.Forms.ComboBox
+    Friend WithEvents txtFiltro As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+End Class

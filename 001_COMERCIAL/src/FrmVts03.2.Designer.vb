@@ -1,0 +1,57 @@
+Partial Class FrmVts03
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlMenu As System.Windows.Forms.Panel
+    Friend WithEvents lblEdo As System.Windows.Forms.Label
+    Friend WithEvents lblEstado As System.Windows.Forms.Label
+    Friend WithEvents tstMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents tstGuardarCambiosP As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tstSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlMsg As System.Windows.Forms.Panel
+    Friend WithEvents picMensajes As System.Windows.Forms.PictureBox
+    Friend WithEvents lblMensajes As System.Windows.Forms.Label
+    Friend WithEvents dgvPedidos As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents txtPCliente As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtPPCliente As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents txtPFCliente As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents txtPFecha As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtPObserva As System.Windows.Forms.TextBox
+    Friend WithEvents dgvDetallesP As System.Windows.Forms.DataGridView
+    Friend WithEvents pnlDPartida As System.Windows.Forms.Panel
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents txtDCantSur As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtDObserva As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents txtDFechaEnt As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents txtDFechaCli As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents txtDCantPar As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Friend WithEvents txtDPrecio As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents dtpDFechaCliN As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpDFechaEP As System.Windows.Forms.DateTimePicker
+    Friend WithEvents mskAcceso As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker2 As System.ComponentModel.BackgroundWorker
+End Class

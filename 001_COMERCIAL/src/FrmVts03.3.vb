@@ -1,0 +1,4 @@
+Partial Public Class FrmVts03
+    Inherits System.Windows.Forms.Form
+
+End Class

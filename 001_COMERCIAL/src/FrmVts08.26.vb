@@ -1,0 +1,91 @@
+Imports Newtonsoft.Json
+Imports Newtonsoft.Json.Linq
+Imports System.Data.SqlClient
+Partial Public Class FrmVts08
+    Inherits System.Windows.Forms.Form
+
+    Private Sub seguimientos(ByVal idEdo As Integer, ByVal observ As String, ByVal iPartida As Integer)
+        Dim chketi, chkreeti As String
+        If ChkEtiqueta.Checked = True Then
+            If sTipoSistema = "AdminPAQ" Then
+                chketi = ".T."
+            Else
+                chketi = "1"
+            End If
+        Else
+            If sTipoSistema = "AdminPAQ" Then
+                chketi = ".F."
+            Else
+                chketi = "0"
+            End If
+        End If
+        If ChkReetiqueta.Checked = True Then
+            If sTipoSistema = "AdminPAQ" Then
+                chkreeti = ".T."
+            Else
+                chkreeti = "1"
+            End If
+        Else
+            If sTipoSistema = "AdminPAQ" Then
+                chkreeti = ".F."
+            Else
+                chkreeti = "0"
+            End If
+        End If
+        Dim fecha As DateTime = ICLSLlenaControl.FechaServer()
+        Dim edoact As String
+        edoact = Trim(IClsDevuelveDts.DevuelveValor("Depto", "tblconceptostk", "WHERE Ident=" & idEdo & " AND ctipodoc=10", "S"))
+        If IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE tipodoc='P' and cfolio = " & txtFolio.Text & " and serie='" & Txtserie.Text & "' and partida=" & iPartida) = 1 Then
+            ''------inserción en seguimiento
+            If sTipoSistema = "AdminPAQ" Then
+                IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida,explo)value(" & txtFolio.Text & "," & idEdo & ",'" & Trim(edoact) & "'," & chketi & "," & chkreeti & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & Txtserie.Text & "'," & iPartida & ",0)")
+                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)value(" & txtFolio.Text & "," & idEdo & ",'" & Trim(edoact) & "'," & chketi & "," & chkreeti & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & Txtserie.Text & "'," & iPartida & ")")
+            Else
+                IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida,explo)values(" & txtFolio.Text & "," & idEdo & ",'" & Trim(edoact) & "'," & chketi & "," & chkreeti & "," & observ & ",'" & fecha.ToString("yyyyMMdd HH:mm:ss") & "','P','" & Txtserie.Text & "'," & iPartida & ",0)")
+                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & txtFolio.Text & "," & idEdo & ",'" & Trim(edoact) & "'," & chketi & "," & chkreeti & "," & observ & ",'" & fecha.ToString("yyyyMMdd HH:mm:ss") & "','P','" & Txtserie.Text & "'," & iPartida & ")")
+            End If
+        Else
+            If sTipoSistema = "AdminPAQ" Then
+                IClsManttoTablas.operacion("UPDATE Seguimiento SET Estado=" & idEdo & ",depto='" & Trim(edoact) & "',Etiquetas=" & chketi & ",agrupa_lot=" & chkreeti & ",Observacio=" & observ & ",Fecha=" & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio = " & txtFolio.Text & " And tipodoc='P' and partida=" & iPartida & " and serie='" & Txtserie.Text & "'")
+                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)value(" & txtFolio.Text & "," & idEdo & ",'" & Trim(edoact) & "'," & chketi & "," & chkreeti & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & Txtserie.Text & "'," & iPartida & ")")
+            Else
+                IClsManttoTablas.operacion("UPDATE Seguimiento SET Estado=" & idEdo & ",depto='" & Trim(edoact) & "',Etiquetas=" & chketi & ",agrupa_lot=" & chkreeti & ",Observacio=" & observ & ",Fecha='" & fecha.ToString("yyyyMMdd HH:mm:ss") & "' WHERE cfolio = " & txtFolio.Text & " AND tipodoc='P' and partida=" & iPartida & " and serie='" & Txtserie.Text & "'")
+                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & txtFolio.Text & "," & idEdo & ",'" & Trim(edoact) & "'," & chketi & "," & chkreeti & "," & observ & ",'" & fecha.ToString("yyyyMMdd HH:mm:ss") & "','P','" & Txtserie.Text & "'," & iPartida & ")")
+            End If
+        End If
+    End Sub
+
+
+    Private Function factor(ByRef cantidad As Double, ByRef codigo As String, ByRef prod As String, ByRef factor1 As Double) As Byte
+        If varClienteStock = 1 Then
+            Dim icva As String = ""
+            Dim ieps As String = ""
+            Dim num As Double
+            If codigo = Nothing Then
+                factor1 = 0
+            Else
+                If sTipoSistema = "AdminPAQ" Then
+                    num = IClsDevuelveDts.DevuelveValor("cimporte01", "MGW10005", "WHERE Ccodigop01 ='" & codigo & "'", "S")
+                Else
+                    num = IClsDevuelveDts.DevuelveValor("CIMPORTEEXTRA1", "admProductos", "WHERE CCODIGOPRODUCTO ='" & codigo & "'", "S")
+                End If
+                If num > 0 Then
+                    Dim aux As Double = FormatNumber(cantidad / num, 0)
+                    Dim aux2 As Double = CInt(aux)
+                    Dim aux3 As Double = (aux - aux2)
+                    If aux2 = 0 Then
+                        aux2 = 1
+                    End If
+                    If aux3 = 0 Then
+                        MsgBox("El siguiente producto " & prod & " no cuadra a cajas el valor sugerido " & num * aux2)
+                        factor = 0
+                        factor1 = num * aux2
+                    End If
+                End If
+            End If
+        End If
+    End Function
+    Private Sub TsbSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbSalir.Click
+        Close()
+    End Sub
+End Class

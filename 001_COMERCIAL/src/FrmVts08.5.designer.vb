@@ -1,0 +1,644 @@
+Partial Class FrmVts08
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart5()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmVts08))
+        Dim DataGridViewCellStyle33 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle34 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle35 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle36 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle37 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle38 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle39 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle40 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle41 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle42 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle43 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.TextBox30.Location = New System.Drawing.Point(ztlgmfqzt.dadjpqgpa(1470719070), zooihptfx.jfavazaqv(-1682431717))
+        Me.TextBox30.Name = "TextBox30"
+        Me.TextBox30.Size = New System.Drawing.Size(hkyczvsil.oszobgsjq(-663923255), ytsgujnjf.iwhuxvmyb(2139484840))
+        Me.TextBox30.TabIndex = ishhkkcaz.lhltnukbr(1728244544)
+        Me.Label101.AutoSize = xeyntlekc.xidvhabkp(300797475) <> 0
+        Me.Label101.BackColor = System.Drawing.SystemColors.Control
+        Me.Label101.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label101.Location = New System.Drawing.Point(rmwmzeytt.kbmvfdysg(-508456426), agkdwgdrj.bbllbjhff(536728216))
+        Me.Label101.Name = "Label101"
+        Me.Label101.Size = New System.Drawing.Size(myugogojf.cjsbwnqxs(160376365), mgpbjmkqz.sbcmgpbyn(985642706))
+        Me.Label101.TabIndex = xeyntlekc.xidvhabkp(300797552)
+        Me.Label101.Text = "Mensajería o transportista"
+        Me.TextBox31.Location = New System.Drawing.Point(snrktospe.hfrhdpcnj(688728940), xdgeowhfl.jkaqnveft(-1705517230))
+        Me.TextBox31.Name = "TextBox31"
+        Me.TextBox31.Size = New System.Drawing.Size(ttzgdebbm.pmerwxdqx(-176427862), wsetlokwc.ycevuwuzx(-1408417817))
+        Me.TextBox31.TabIndex = vsabessao.pinbhzjnx(-662823748)
+        Me.Label102.AutoSize = ykcndzuzj.kudzhoibe(1379054385) <> 0
+        Me.Label102.BackColor = System.Drawing.SystemColors.Control
+        Me.Label102.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label102.Location = New System.Drawing.Point(npshqgdiq.qerpbwpkb(-1697580963), zooulscnu.oxlrripkr(1436242962))
+        Me.Label102.Name = "Label102"
+        Me.Label102.Size = New System.Drawing.Size(cgtelwjhp.ztopjsrwa(1654687046), qnzyfoqnu.nscvgtyst(-864547181))
+        Me.Label102.TabIndex = vwegasvoz.mtpjuzpck(562154449)
+        Me.Label102.Text = "Número de Guía"
+        Me.TextBox32.Location = New System.Drawing.Point(rmwmzeytt.kbmvfdysg(-508456462), ojdzsvdcz.aysxhdxrt(-364870857))
+        Me.TextBox32.Name = "TextBox32"
+        Me.TextBox32.Size = New System.Drawing.Size(hkyczvsil.oszobgsjq(-663923255), shbqzqosw.ftfwgcxdk(1980270539))
+        Me.TextBox32.TabIndex = kngnayqka.icaolijmn(1345040672)
+        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.Label86)
+        Me.GroupBox1.Controls.Add(Me.Label87)
+        Me.GroupBox1.Controls.Add(Me.Label88)
+        Me.GroupBox1.Controls.Add(Me.Label89)
+        Me.GroupBox1.Controls.Add(Me.Label90)
+        Me.GroupBox1.Controls.Add(Me.Label91)
+        Me.GroupBox1.Controls.Add(Me.Label92)
+        Me.GroupBox1.Controls.Add(Me.Label93)
+        Me.GroupBox1.Controls.Add(Me.Label94)
+        Me.GroupBox1.Controls.Add(Me.Panel45)
+        Me.GroupBox1.Controls.Add(Me.txtTelefono1E)
+        Me.GroupBox1.Controls.Add(Me.Panel48)
+        Me.GroupBox1.Controls.Add(Me.txtPaisE)
+        Me.GroupBox1.Controls.Add(Me.Panel49)
+        Me.GroupBox1.Controls.Add(Me.txtCiudadE)
+        Me.GroupBox1.Controls.Add(Me.Panel50)
+        Me.GroupBox1.Controls.Add(Me.txtEstadoE)
+        Me.GroupBox1.Controls.Add(Me.Panel51)
+        Me.GroupBox1.Controls.Add(Me.txtMunicipioE)
+        Me.GroupBox1.Controls.Add(Me.Panel52)
+        Me.GroupBox1.Controls.Add(Me.Panel53)
+        Me.GroupBox1.Controls.Add(Me.txtCodPosE)
+        Me.GroupBox1.Controls.Add(Me.txtNumIntE)
+        Me.GroupBox1.Controls.Add(Me.Panel54)
+        Me.GroupBox1.Controls.Add(Me.txtColoniaE)
+        Me.GroupBox1.Controls.Add(Me.Panel55)
+        Me.GroupBox1.Controls.Add(Me.txtNumExtE)
+        Me.GroupBox1.Controls.Add(Me.Panel56)
+        Me.GroupBox1.Controls.Add(Me.TxtCalleE)
+        Me.GroupBox1.Controls.Add(Me.Label95)
+        Me.GroupBox1.Location = New System.Drawing.Point(jxsdbyehp.ogsokovqt(-1011542912), hkyczvsil.oszobgsjq(-663923236))
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(laqfajaig.wxeacymuk(-1240635447), agkdwgdrj.bbllbjhff(536728335))
+        Me.GroupBox1.TabIndex = dmqjuzmzl.fcgpgfnpb(-400113100)
+        Me.GroupBox1.TabStop = rmwmzeytt.kbmvfdysg(-508456451) <> 0
+        Me.Button1.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.Button1.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Button1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Button1.Image = My.Resources.Resources.magnifier_zoom_actual_equal
+        Me.Button1.ImageAlign = CType(rmwmzeytt.kbmvfdysg(-508456563), System.Drawing.ContentAlignment)
+        Me.Button1.Location = New System.Drawing.Point(iraoqpexb.qhuvonmxn(-1885196250), aijtxtbxh.ggrulbyao(655310426))
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(kmfnqqauy.edkuklpgq(-1412999713), gwppfjxyr.bnuzfsvbs(378191719))
+        Me.Button1.TabIndex = yqsjjmwcj.jgahqudth(1768944587)
+        Me.Button1.Text = "F3"
+        Me.Button1.TextAlign = CType(vwegasvoz.mtpjuzpck(562154467), System.Drawing.ContentAlignment)
+        Me.Button1.UseVisualStyleBackColor = kmfnqqauy.edkuklpgq(-1412999705) <> 0
+        Me.Label86.AutoSize = wzzyrgmmz.evoggrnms(961733071) <> 0
+        Me.Label86.BackColor = System.Drawing.SystemColors.Control
+        Me.Label86.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label86.Location = New System.Drawing.Point(kngnayqka.icaolijmn(1345040817), cgtelwjhp.ztopjsrwa(1654686878))
+        Me.Label86.Name = "Label86"
+        Me.Label86.Size = New System.Drawing.Size(cgtelwjhp.ztopjsrwa(1654687043), eadcctgxl.beseeeywc(709271318))
+        Me.Label86.TabIndex = nmsvoutmz.mpcauaset(1225170420)
+        Me.Label86.Text = "Teléfono Núm 1"
+        Me.Label87.AutoSize = imrakrpmo.qvtpewkse(1127107970) <> 0
+        Me.Label87.BackColor = System.Drawing.SystemColors.Control
+        Me.Label87.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label87.Location = New System.Drawing.Point(aqvmbadwl.ulihbavez(-424346099), lkuufbgcw.rkqvqqfqq(1347181228))
+        Me.Label87.Name = "Label87"
+        Me.Label87.Size = New System.Drawing.Size(jxsdbyehp.ogsokovqt(-1011542914), iupgjntqt.jefbrghqi(-81437819))
+        Me.Label87.TabIndex = rykqojrez.hpftnsmwm(259892358)
+        Me.Label87.Text = "País"
+        Me.Label88.AutoSize = lickqikkb.rxjojqfgm(2058735780) <> 0
+        Me.Label88.BackColor = System.Drawing.SystemColors.Control
+        Me.Label88.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label88.Location = New System.Drawing.Point(yptghjfhg.cayauceqa(-925944521), jxsdbyehp.ogsokovqt(-1011542979))
+        Me.Label88.Name = "Label88"
+        Me.Label88.Size = New System.Drawing.Size(iagzqmkzi.inkcqwfpq(-121535562), ztlgmfqzt.dadjpqgpa(1470719731))
+        Me.Label88.TabIndex = lickqikkb.rxjojqfgm(2058736482)
+        Me.Label88.Text = "Ciudad"
+        Me.Label89.AutoSize = gyhfhztis.akbhrjovg(778014422) <> 0
+        Me.Label89.BackColor = System.Drawing.SystemColors.Control
+        Me.Label89.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label89.Location = New System.Drawing.Point(mgpbjmkqz.sbcmgpbyn(985642100), agkdwgdrj.bbllbjhff(536728406))
+        Me.Label89.Name = "Label89"
+        Me.Label89.Size = New System.Drawing.Size(ykcndzuzj.kudzhoibe(1379053802), zrdelbchs.xemmqopiq(765856688))
+        Me.Label89.TabIndex = jxsdbyehp.ogsokovqt(-1011542971)
+        Me.Label89.Text = "Estado"
+        Me.Label90.AutoSize = qrbkhswxc.nnvkfffoj(981906637) <> 0
+        Me.Label90.BackColor = System.Drawing.SystemColors.Control
+        Me.Label90.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label90.Location = New System.Drawing.Point(rytkzkahk.kzbkicogf(1200557360), pxwutykyn.nqxfypvdc(556215748))
+        Me.Label90.Name = "Label90"
+        Me.Label90.Size = New System.Drawing.Size(zdvtejamj.aswkjhhaf(1992141081), cgtelwjhp.ztopjsrwa(1654686985))
+        Me.Label90.TabIndex = zooihptfx.jfavazaqv(-1682431698)
+        Me.Label90.Text = "Municipio"
+        Me.Label91.AutoSize = rykqojrez.hpftnsmwm(259892289) <> 0
+        Me.Label91.BackColor = System.Drawing.SystemColors.Control
+        Me.Label91.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label91.Location = New System.Drawing.Point(gyhfhztis.akbhrjovg(778010694), ygtlissva.coetgspau(1334230695))
+        Me.Label91.Name = "Label91"
+        Me.Label91.Size = New System.Drawing.Size(lofnaqyri.wzbkwtuov(-1770518825), nmfwefmoy.jcuryqrdg(1869483402))
+        Me.Label91.TabIndex = laqfajaig.wxeacymuk(-1240636410)
+        Me.Label91.Text = "CP"
+        Me.Label92.AutoSize = ytbxanikz.jjcwbejoz(1722610800) <> 0
+        Me.Label92.BackColor = System.Drawing.SystemColors.Control
+        Me.Label92.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label92.Location = New System.Drawing.Point(zooihptfx.jfavazaqv(-1682431647), gyhfhztis.akbhrjovg(778014347))
+        Me.Label92.Name = "Label92"
+        Me.Label92.Size = New System.Drawing.Size(kyvptfofd.tufzcbkyg(-615357148), cyztmlkwi.rhjtxcryb(-467027512))
+        Me.Label92.TabIndex = junpqpovm.chyicbmao(-594934912)
+        Me.Label92.Text = "Colonia"
+        Me.Label93.AutoSize = ishhkkcaz.lhltnukbr(1728244656) <> 0
+        Me.Label93.BackColor = System.Drawing.SystemColors.Control
+        Me.Label93.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label93.Location = New System.Drawing.Point(pxwutykyn.nqxfypvdc(556215975), gegohrhmu.tqzpdwrxj(658301723))
+        Me.Label93.Name = "Label93"
+        Me.Label93.Size = New System.Drawing.Size(gbyhyfvfp.jqasqtees(775117774), lickqikkb.rxjojqfgm(2058735768))
+        Me.Label93.TabIndex = cyztmlkwi.rhjtxcryb(-467027945)
+        Me.Label93.Text = "Núm int"
+        Me.Label94.AutoSize = dmqjuzmzl.fcgpgfnpb(-400113130) <> 0
+        Me.Label94.BackColor = System.Drawing.SystemColors.Control
+        Me.Label94.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label94.Location = New System.Drawing.Point(cgtelwjhp.ztopjsrwa(1654686823), twphkqrjj.ufsijbety(-1842954744))
+        Me.Label94.Name = "Label94"
+        Me.Label94.Size = New System.Drawing.Size(wsetlokwc.ycevuwuzx(-1408417827), qnzyfoqnu.nscvgtyst(-864547181))
+        Me.Label94.TabIndex = gwcxaoohe.uspwrozcm(-1767657721)
+        Me.Label94.Text = "Núm ext"
+        Me.Panel45.BorderStyle = CType(xeyntlekc.xidvhabkp(300797475), System.Windows.Forms.BorderStyle)
+        Me.Panel45.Location = New System.Drawing.Point(lkuufbgcw.rkqvqqfqq(1347181166), idpfxozoa.teazfctbz(2077937676))
+        Me.Panel45.Name = "Panel45"
+        Me.Panel45.Size = New System.Drawing.Size(shbqzqosw.ftfwgcxdk(1980270412), usyfqvtun.hjcfynouq(1615621638))
+        Me.Panel45.TabIndex = qrbkhswxc.nnvkfffoj(981906562)
+        Me.txtTelefono1E.BackColor = System.Drawing.SystemColors.Control
+        Me.txtTelefono1E.BorderStyle = CType(htxtbqrpb.xomkorlwh(-727165971), System.Windows.Forms.BorderStyle)
+        Me.txtTelefono1E.Location = New System.Drawing.Point(kmfnqqauy.edkuklpgq(-1413002590), vwegasvoz.mtpjuzpck(562154258))
+        Me.txtTelefono1E.Name = "txtTelefono1E"
+        Me.txtTelefono1E.Size = New System.Drawing.Size(whzzjuxqg.lwqakojyc(-218803746), gbyhyfvfp.jqasqtees(775117612))
+        Me.txtTelefono1E.TabIndex = jxsdbyehp.ogsokovqt(-1011542948)
+        Me.Panel48.BorderStyle = CType(vsabessao.pinbhzjnx(-662823094), System.Windows.Forms.BorderStyle)
+        Me.Panel48.Location = New System.Drawing.Point(cgtelwjhp.ztopjsrwa(1654686986), jxsdbyehp.ogsokovqt(-1011543010))
+        Me.Panel48.Name = "Panel48"
+        Me.Panel48.Size = New System.Drawing.Size(xeyntlekc.xidvhabkp(300797651), pminguudz.gckpmwovb(1967761746))
+        Me.Panel48.TabIndex = zjnvdvwuc.vmvadbgzz(-1627186093)
+        Me.txtPaisE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtPaisE.BorderStyle = CType(lofnaqyri.wzbkwtuov(-1770518836), System.Windows.Forms.BorderStyle)
+        Me.txtPaisE.Location = New System.Drawing.Point(iagzqmkzi.inkcqwfpq(-121535592), whzzjuxqg.lwqakojyc(-218803720))
+        Me.txtPaisE.Name = "txtPaisE"
+        Me.txtPaisE.Size = New System.Drawing.Size(qqmdtofun.vvtcmzazb(-1847869775), ztlgmfqzt.dadjpqgpa(1470719731))
+        Me.txtPaisE.TabIndex = iagzqmkzi.inkcqwfpq(-121535571)
+        Me.Panel49.BorderStyle = CType(gbyhyfvfp.jqasqtees(775117624), System.Windows.Forms.BorderStyle)
+        Me.Panel49.Location = New System.Drawing.Point(kngnayqka.icaolijmn(1345040820), eadcctgxl.beseeeywc(709271494))
+        Me.Panel49.Name = "Panel49"
+        Me.Panel49.Size = New System.Drawing.Size(hehpvyadq.tdtsddlfc(-266542075), vpnvhxyjy.xgigdsezk(989559384))
+        Me.Panel49.TabIndex = agkdwgdrj.bbllbjhff(536728240)
+        Me.txtCiudadE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCiudadE.BorderStyle = CType(elaecckcb.mkheyhxby(1041980275), System.Windows.Forms.BorderStyle)
+        Me.txtCiudadE.Location = New System.Drawing.Point(idpfxozoa.teazfctbz(2077937728), vwegasvoz.mtpjuzpck(562154482))
+        Me.txtCiudadE.Name = "txtCiudadE"
+        Me.txtCiudadE.Size = New System.Drawing.Size(yptghjfhg.cayauceqa(-925944570), iagzqmkzi.inkcqwfpq(-121535587))
+        Me.txtCiudadE.TabIndex = zdvtejamj.aswkjhhaf(1992141077)
+        Me.Panel50.BorderStyle = CType(qrbkhswxc.nnvkfffoj(981906637), System.Windows.Forms.BorderStyle)
+        Me.Panel50.Location = New System.Drawing.Point(pxwutykyn.nqxfypvdc(556216048), ytbxanikz.jjcwbejoz(1722611156))
+        Me.Panel50.Name = "Panel50"
+        Me.Panel50.Size = New System.Drawing.Size(rmwmzeytt.kbmvfdysg(-508456434), hehpvyadq.tdtsddlfc(-266542219))
+        Me.Panel50.TabIndex = uuwxrmrjp.xduvcsgqn(-1015850313)
+        Me.txtEstadoE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtEstadoE.BorderStyle = CType(pytdnaxrh.bstagbpio(-415996009), System.Windows.Forms.BorderStyle)
+        Me.txtEstadoE.Location = New System.Drawing.Point(iraoqpexb.qhuvonmxn(-1885196040), nmsvoutmz.mpcauaset(1225170430))
+        Me.txtEstadoE.Name = "txtEstadoE"
+        Me.txtEstadoE.Size = New System.Drawing.Size(lkuufbgcw.rkqvqqfqq(1347181218), whzzjuxqg.lwqakojyc(-218803874))
+        Me.txtEstadoE.TabIndex = gbyhyfvfp.jqasqtees(775117808)
+        Me.Panel51.BorderStyle = CType(pytdnaxrh.bstagbpio(-415996016), System.Windows.Forms.BorderStyle)
+        Me.Panel51.Location = New System.Drawing.Point(ytsgujnjf.iwhuxvmyb(2139484854), wsetlokwc.ycevuwuzx(-1408417874))
+        Me.Panel51.Name = "Panel51"
+        Me.Panel51.Size = New System.Drawing.Size(iazawbref.rmfciayff(912553305), ttzgdebbm.pmerwxdqx(-176427735))
+        Me.Panel51.TabIndex = ykcndzuzj.kudzhoibe(1379053818)
+        Me.txtMunicipioE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtMunicipioE.BorderStyle = CType(snrktospe.hfrhdpcnj(688729016), System.Windows.Forms.BorderStyle)
+        Me.txtMunicipioE.Location = New System.Drawing.Point(vsabessao.pinbhzjnx(-662823085), cyztmlkwi.rhjtxcryb(-467027958))
+        Me.txtMunicipioE.Name = "txtMunicipioE"
+        Me.txtMunicipioE.Size = New System.Drawing.Size(yptghjfhg.cayauceqa(-925944570), usyfqvtun.hjcfynouq(1615621642))
+        Me.txtMunicipioE.TabIndex = htxtbqrpb.xomkorlwh(-727166044)
+        Me.Panel52.BorderStyle = CType(ttzgdebbm.pmerwxdqx(-176427735), System.Windows.Forms.BorderStyle)
+        Me.Panel52.Location = New System.Drawing.Point(lkuufbgcw.rkqvqqfqq(1347181529), qrbkhswxc.nnvkfffoj(981906561))
+        Me.Panel52.Name = "Panel52"
+        Me.Panel52.Size = New System.Drawing.Size(ojdzsvdcz.aysxhdxrt(-364870905), aijtxtbxh.ggrulbyao(655310413))
+        Me.Panel52.TabIndex = rykqojrez.hpftnsmwm(259892372)
+        Me.Panel53.BorderStyle = CType(vzctcqygi.fbswqwork(-1024661596), System.Windows.Forms.BorderStyle)
+        Me.Panel53.Location = New System.Drawing.Point(htxtbqrpb.xomkorlwh(-727166510), zooulscnu.oxlrripkr(1436242971))
+        Me.Panel53.Name = "Panel53"
+        Me.Panel53.Size = New System.Drawing.Size(ypfozjagq.zxqudsvis(-1141490510), fkcuyphid.iqrplkqgt(-1887091263))
+        Me.Panel53.TabIndex = mgpbjmkqz.sbcmgpbyn(985642667)
+        Me.txtCodPosE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCodPosE.BorderStyle = CType(pminguudz.gckpmwovb(1967761757), System.Windows.Forms.BorderStyle)
+        Me.txtCodPosE.Location = New System.Drawing.Point(lofnaqyri.wzbkwtuov(-1770518663), zrdelbchs.xemmqopiq(765856722))
+        Me.txtCodPosE.Name = "txtCodPosE"
+        Me.txtCodPosE.Size = New System.Drawing.Size(tqgeethxt.qmoqubggu(-773507939), ytsgujnjf.iwhuxvmyb(2139484851))
+        Me.txtCodPosE.TabIndex = meryshpus.qtgevcvhy(-1968411712)
+        Me.txtNumIntE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtNumIntE.BorderStyle = CType(pxwutykyn.nqxfypvdc(556215398), System.Windows.Forms.BorderStyle)
+        Me.txtNumIntE.Location = New System.Drawing.Point(qkwryqitl.qfczaleax(-774706642), chcismzbv.cvghyngyd(-165766718))
+        Me.txtNumIntE.Name = "txtNumIntE"
+        Me.txtNumIntE.Size = New System.Drawing.Size(iupgjntqt.jefbrghqi(-81437741), kngnayqka.icaolijmn(1345040640))
+        Me.txtNumIntE.TabIndex = htxtbqrpb.xomkorlwh(-727166048)
+        Me.Panel54.BorderStyle = CType(yptghjfhg.cayauceqa(-925947274), System.Windows.Forms.BorderStyle)
+        Me.Panel54.Location = New System.Drawing.Point(elaecckcb.mkheyhxby(1041980166), ybjyfsxvj.soirotqrw(-760658349))
+        Me.Panel54.Name = "Panel54"
+        Me.Panel54.Size = New System.Drawing.Size(htxtbqrpb.xomkorlwh(-727166892), qrbkhswxc.nnvkfffoj(981906637))
+        Me.Panel54.TabIndex = rytkzkahk.kzbkicogf(1200557325)
+        Me.txtColoniaE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtColoniaE.BorderStyle = CType(zncolakzc.uyxyshhda(-2086212475), System.Windows.Forms.BorderStyle)
+        Me.txtColoniaE.Location = New System.Drawing.Point(enyrqfxnx.wtdszdmay(-1530033564), ojdzsvdcz.aysxhdxrt(-364870860))
+        Me.txtColoniaE.Name = "txtColoniaE"
+        Me.txtColoniaE.Size = New System.Drawing.Size(yqsjjmwcj.jgahqudth(1768943801), junpqpovm.chyicbmao(-594934838))
+        Me.txtColoniaE.TabIndex = usyfqvtun.hjcfynouq(1615622100)
+        Me.Panel55.BorderStyle = CType(dubiwluin.ptufntlqk(-655807756), System.Windows.Forms.BorderStyle)
+        Me.Panel55.Location = New System.Drawing.Point(zrnuubnfo.hruzatmcl(-1650827892), kmfnqqauy.edkuklpgq(-1412999736))
+        Me.Panel55.Name = "Panel55"
+        Me.Panel55.Size = New System.Drawing.Size(fkcuyphid.iqrplkqgt(-1887091321), pxwutykyn.nqxfypvdc(556215393))
+        Me.Panel55.TabIndex = junpqpovm.chyicbmao(-594934863)
+        Me.txtNumExtE.BackColor = System.Drawing.SystemColors.Control
+        Me.txtNumExtE.BorderStyle = CType(yptghjfhg.cayauceqa(-925947273), System.Windows.Forms.BorderStyle)
+        Me.txtNumExtE.Location = New System.Drawing.Point(kmfnqqauy.edkuklpgq(-1413002392), qqmdtofun.vvtcmzazb(-1847870161))
+        Me.txtNumExtE.Name = "txtNumExtE"
+        Me.txtNumExtE.Size = New System.Drawing.Size(chcismzbv.cvghyngyd(-165766729), jxsdbyehp.ogsokovqt(-1011542898))
+        Me.txtNumExtE.TabIndex = yptghjfhg.cayauceqa(-925947226)
+        Me.Panel56.BorderStyle = CType(aijtxtbxh.ggrulbyao(655310413), System.Windows.Forms.BorderStyle)
+        Me.Panel56.Location = New System.Drawing.Point(uigeejoyx.kcujcruas(1693078336), pxwutykyn.nqxfypvdc(556215303))
+        Me.Panel56.Name = "Panel56"
+        Me.Panel56.Size = New System.Drawing.Size(vymebawbs.tfeshxlni(677336270), kyvptfofd.tufzcbkyg(-615357107))
+        Me.Panel56.TabIndex = eadcctgxl.beseeeywc(709271349)
+        Me.TxtCalleE.BackColor = System.Drawing.SystemColors.Control
+        Me.TxtCalleE.BorderStyle = CType(trogghziu.vivbivcuf(881754051), System.Windows.Forms.BorderStyle)
+        Me.TxtCalleE.Location = New System.Drawing.Point(myugogojf.cjsbwnqxs(160376486), hndugjphd.qtecqtrso(13660299))
+        Me.TxtCalleE.Name = "TxtCalleE"
+        Me.TxtCalleE.Size = New System.Drawing.Size(cgtelwjhp.ztopjsrwa(1654686800), aijtxtbxh.ggrulbyao(655310425))
+        Me.TxtCalleE.TabIndex = cgtelwjhp.ztopjsrwa(1654687022)
+        Me.Label95.AutoSize = kwdepctcq.buqiowzgc(-890897426) <> 0
+        Me.Label95.BackColor = System.Drawing.SystemColors.Control
+        Me.Label95.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label95.Location = New System.Drawing.Point(gegohrhmu.tqzpdwrxj(658301728), lkuufbgcw.rkqvqqfqq(1347181837))
+        Me.Label95.Name = "Label95"
+        Me.Label95.Size = New System.Drawing.Size(pminguudz.gckpmwovb(1967761791), vymebawbs.tfeshxlni(677336974))
+        Me.Label95.TabIndex = ztlgmfqzt.dadjpqgpa(1470719645)
+        Me.Label95.Text = "Calle"
+        Me.pnlMovAdmon.BorderStyle = CType(kyvptfofd.tufzcbkyg(-615357107), System.Windows.Forms.BorderStyle)
+        Me.pnlMovAdmon.Controls.Add(Me.Panel9)
+        Me.pnlMovAdmon.Controls.Add(Me.GroupBox3)
+        Me.pnlMovAdmon.Location = New System.Drawing.Point(ojdzsvdcz.aysxhdxrt(-364871151), kyvptfofd.tufzcbkyg(-615357029))
+        Me.pnlMovAdmon.Name = "pnlMovAdmon"
+        Me.pnlMovAdmon.Size = New System.Drawing.Size(dubiwluin.ptufntlqk(-655807547), laqfajaig.wxeacymuk(-1240636313))
+        Me.pnlMovAdmon.TabIndex = ytbxanikz.jjcwbejoz(1722611104)
+        Me.pnlMovAdmon.Visible = shbqzqosw.ftfwgcxdk(1980270559) <> 0
+        Me.Panel9.AutoSize = mgpbjmkqz.sbcmgpbyn(985642726) <> 0
+        Me.Panel9.BackgroundImage = My.Resources.Resources.degradado2
+        Me.Panel9.BackgroundImageLayout = CType(zooulscnu.oxlrripkr(1436242993), System.Windows.Forms.ImageLayout)
+        Me.Panel9.Controls.Add(Me.ToolStrip7)
+        Me.Panel9.Location = New System.Drawing.Point(ojdzsvdcz.aysxhdxrt(-364870843), htxtbqrpb.xomkorlwh(-727166062))
+        Me.Panel9.Name = "Panel9"
+        Me.Panel9.Size = New System.Drawing.Size(fkcuyphid.iqrplkqgt(-1887091002), dmqjuzmzl.fcgpgfnpb(-400113096))
+        Me.Panel9.TabIndex = myugogojf.cjsbwnqxs(160376469)
+        Me.ToolStrip7.BackColor = System.Drawing.Color.Transparent
+        Me.ToolStrip7.BackgroundImageLayout = CType(nmfwefmoy.jcuryqrdg(1869483408), System.Windows.Forms.ImageLayout)
+        Me.ToolStrip7.GripStyle = CType(nmsvoutmz.mpcauaset(1225169967), System.Windows.Forms.ToolStripGripStyle)
+        Me.ToolStrip7.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbaceptar, Me.tsbCancelaMov, Me.ToolStripSeparator8})
+        Me.ToolStrip7.Location = New System.Drawing.Point(whzzjuxqg.lwqakojyc(-218803893), qkwryqitl.qfczaleax(-774704023))
+        Me.ToolStrip7.Name = "ToolStrip7"
+        Me.ToolStrip7.Size = New System.Drawing.Size(nmsvoutmz.mpcauaset(1225170223), xdgeowhfl.jkaqnveft(-1705517242))
+        Me.ToolStrip7.TabIndex = mgpbjmkqz.sbcmgpbyn(985642707)
+        Me.ToolStrip7.Text = "ToolStrip7"
+        Me.tsbaceptar.BackgroundImageLayout = CType(trogghziu.vivbivcuf(881754054), System.Windows.Forms.ImageLayout)
+        Me.tsbaceptar.Image = My.Resources.Resources.si
+        Me.tsbaceptar.ImageAlign = CType(gwcxaoohe.uspwrozcm(-1767657640), System.Drawing.ContentAlignment)
+        Me.tsbaceptar.ImageScaling = CType(hehpvyadq.tdtsddlfc(-266542220), System.Windows.Forms.ToolStripItemImageScaling)
+        Me.tsbaceptar.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbaceptar.Name = "tsbaceptar"
+        Me.tsbaceptar.Size = New System.Drawing.Size(qkwryqitl.qfczaleax(-774704035), rgbzdlglu.wqeawviae(1008511691))
+        Me.tsbaceptar.Text = "Aceptar"
+        Me.tsbaceptar.TextImageRelation = CType(junpqpovm.chyicbmao(-594934786), System.Windows.Forms.TextImageRelation)
+        Me.tsbCancelaMov.Image = My.Resources.Resources.cross
+        Me.tsbCancelaMov.ImageAlign = CType(cyztmlkwi.rhjtxcryb(-467027497), System.Drawing.ContentAlignment)
+        Me.tsbCancelaMov.ImageScaling = CType(usyfqvtun.hjcfynouq(1615621639), System.Windows.Forms.ToolStripItemImageScaling)
+        Me.tsbCancelaMov.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbCancelaMov.Name = "tsbCancelaMov"
+        Me.tsbCancelaMov.Size = New System.Drawing.Size(elaecckcb.mkheyhxby(1041980200), junpqpovm.chyicbmao(-594934880))
+        Me.tsbCancelaMov.Text = "Cancelar"
+        Me.tsbCancelaMov.TextAlign = CType(nmfwefmoy.jcuryqrdg(1869483927), System.Drawing.ContentAlignment)
+        Me.tsbCancelaMov.TextImageRelation = CType(myugogojf.cjsbwnqxs(160376493), System.Windows.Forms.TextImageRelation)
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator8.Size = New System.Drawing.Size(hndugjphd.qtecqtrso(13660304), unkpijqta.azncfocmn(-2118915107))
+        Me.GroupBox3.Controls.Add(Me.chkMovadmon)
+        Me.GroupBox3.Location = New System.Drawing.Point(qnzyfoqnu.nscvgtyst(-864547164), pxwutykyn.nqxfypvdc(556215298))
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(iazawbref.rmfciayff(912553346), nmsvoutmz.mpcauaset(1225170410))
+        Me.GroupBox3.TabIndex = yqsjjmwcj.jgahqudth(1768944515)
+        Me.GroupBox3.TabStop = qnzyfoqnu.nscvgtyst(-864547168) <> 0
+        Me.chkMovadmon.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType(xeyntlekc.xidvhabkp(300797475), System.Drawing.FontStyle), CType(cyztmlkwi.rhjtxcryb(-467027498), System.Drawing.GraphicsUnit), CType(gwcxaoohe.uspwrozcm(-1767657658), Byte))
+        Me.chkMovadmon.Location = New System.Drawing.Point(cgtelwjhp.ztopjsrwa(1654686983), zooulscnu.oxlrripkr(1436242979))
+        Me.chkMovadmon.Name = "chkMovadmon"
+        Me.chkMovadmon.Size = New System.Drawing.Size(ytbxanikz.jjcwbejoz(1722610992), gbyhyfvfp.jqasqtees(775117782))
+        Me.chkMovadmon.TabIndex = aijtxtbxh.ggrulbyao(655310737)
+        Me.chkMovadmon.Text = "Movimiento Administrativo"
+        Me.chkMovadmon.UseVisualStyleBackColor = zjnvdvwuc.vmvadbgzz(-1627185778) <> 0
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Código"
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn1.Width = rmwmzeytt.kbmvfdysg(-508456377)
+        Me.DataGridViewTextBoxColumn2.HeaderText = "Nombre"
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.DataGridViewTextBoxColumn2.Visible = npzudocoz.xugfvkhlc(-193033077) <> 0
+        Me.DataGridViewTextBoxColumn2.Width = gyhfhztis.akbhrjovg(778011087)
+        DataGridViewCellStyle33.Alignment = CType(ojdzsvdcz.aysxhdxrt(-364870827), System.Windows.Forms.DataGridViewContentAlignment)
+        DataGridViewCellStyle33.Format = "N3"
+        DataGridViewCellStyle33.NullValue = Nothing
+        Me.DataGridViewTextBoxColumn3.DefaultCellStyle = DataGridViewCellStyle33
+        Me.DataGridViewTextBoxColumn3.HeaderText = "Almacén"
+        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        Me.DataGridViewTextBoxColumn3.Visible = myugogojf.cjsbwnqxs(160376492) <> 0
+        Me.DataGridViewTextBoxColumn3.Width = qrbkhswxc.nnvkfffoj(981906566)
+        DataGridViewCellStyle34.Alignment = CType(ypfozjagq.zxqudsvis(-1141490511), System.Windows.Forms.DataGridViewContentAlignment)
+        Me.DataGridViewTextBoxColumn4.DefaultCellStyle = DataGridViewCellStyle34
+        Me.DataGridViewTextBoxColumn4.HeaderText = "Cantidad"
+        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.DataGridViewTextBoxColumn4.Visible = jxsdbyehp.ogsokovqt(-1011542909) <> 0
+        Me.DataGridViewTextBoxColumn4.Width = kwdepctcq.buqiowzgc(-890897520)
+        DataGridViewCellStyle35.Alignment = CType(zooihptfx.jfavazaqv(-1682431623), System.Windows.Forms.DataGridViewContentAlignment)
+        Me.DataGridViewTextBoxColumn5.DefaultCellStyle = DataGridViewCellStyle35
+        Me.DataGridViewTextBoxColumn5.HeaderText = "Unidad"
+        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
+        Me.DataGridViewTextBoxColumn5.Visible = cyztmlkwi.rhjtxcryb(-467027499) <> 0
+        Me.DataGridViewTextBoxColumn5.Width = ypfozjagq.zxqudsvis(-1141490512)
+        Me.DataGridViewTextBoxColumn6.HeaderText = "Existencia"
+        Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6"
+        Me.DataGridViewTextBoxColumn6.Visible = vsabessao.pinbhzjnx(-662823091) <> 0
+        DataGridViewCellStyle36.Alignment = CType(kngnayqka.icaolijmn(1345040691), System.Windows.Forms.DataGridViewContentAlignment)
+        Me.DataGridViewTextBoxColumn7.DefaultCellStyle = DataGridViewCellStyle36
+        Me.DataGridViewTextBoxColumn7.HeaderText = "Precio"
+        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
+        Me.DataGridViewTextBoxColumn7.Visible = chcismzbv.cvghyngyd(-165766669) <> 0
+        Me.DataGridViewTextBoxColumn7.Width = wzzyrgmmz.evoggrnms(961732610)
+        DataGridViewCellStyle37.Alignment = CType(xdgeowhfl.jkaqnveft(-1705517220), System.Windows.Forms.DataGridViewContentAlignment)
+        Me.DataGridViewTextBoxColumn8.DefaultCellStyle = DataGridViewCellStyle37
+        Me.DataGridViewTextBoxColumn8.HeaderText = "Neto"
+        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
+        Me.DataGridViewTextBoxColumn8.Visible = kmfnqqauy.edkuklpgq(-1412999705) <> 0
+        Me.DataGridViewTextBoxColumn8.Width = zrnuubnfo.hruzatmcl(-1650828079)
+        Me.DataGridViewTextBoxColumn9.HeaderText = "%Descuento"
+        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
+        Me.DataGridViewTextBoxColumn9.Visible = fkcuyphid.iqrplkqgt(-1887091258) <> 0
+        Me.DataGridViewTextBoxColumn9.Width = ojdzsvdcz.aysxhdxrt(-364870885)
+        Me.DataGridViewTextBoxColumn10.HeaderText = "Descuento"
+        Me.DataGridViewTextBoxColumn10.Name = "DataGridViewTextBoxColumn10"
+        Me.DataGridViewTextBoxColumn10.Visible = qrbkhswxc.nnvkfffoj(981906626) <> 0
+        Me.DataGridViewTextBoxColumn10.Width = twphkqrjj.ufsijbety(-1842954656)
+        Me.DataGridViewTextBoxColumn11.HeaderText = "% IVA"
+        Me.DataGridViewTextBoxColumn11.Name = "DataGridViewTextBoxColumn11"
+        Me.DataGridViewTextBoxColumn11.Visible = ishhkkcaz.lhltnukbr(1728244671) <> 0
+        Me.DataGridViewTextBoxColumn11.Width = qkwryqitl.qfczaleax(-774706268)
+        DataGridViewCellStyle38.Alignment = CType(iazawbref.rmfciayff(912553258), System.Windows.Forms.DataGridViewContentAlignment)
+        Me.DataGridViewTextBoxColumn12.DefaultCellStyle = DataGridViewCellStyle38
+        Me.DataGridViewTextBoxColumn12.HeaderText = "Iva"
+        Me.DataGridViewTextBoxColumn12.Name = "DataGridViewTextBoxColumn12"
+        Me.DataGridViewTextBoxColumn12.Visible = kngnayqka.icaolijmn(1345040755) <> 0
+        Me.DataGridViewTextBoxColumn12.Width = iagzqmkzi.inkcqwfpq(-121535532)
+        DataGridViewCellStyle39.Alignment = CType(myugogojf.cjsbwnqxs(160376556), System.Windows.Forms.DataGridViewContentAlignment)
+        Me.DataGridViewTextBoxColumn13.DefaultCellStyle = DataGridViewCellStyle39
+        Me.DataGridViewTextBoxColumn13.HeaderText = "Total"
+        Me.DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13"
+        Me.DataGridViewTextBoxColumn13.Visible = rmwmzeytt.kbmvfdysg(-508456451) <> 0
+        Me.DataGridViewTextBoxColumn13.Width = zrdelbchs.xemmqopiq(765856761)
+        Me.DataGridViewTextBoxColumn14.HeaderText = "Referencia"
+        Me.DataGridViewTextBoxColumn14.Name = "DataGridViewTextBoxColumn14"
+        Me.DataGridViewTextBoxColumn14.Visible = shbqzqosw.ftfwgcxdk(1980270559) <> 0
+        Me.DataGridViewTextBoxColumn14.Width = ytbxanikz.jjcwbejoz(1722611143)
+        Me.DataGridViewTextBoxColumn15.HeaderText = "ComVenta"
+        Me.DataGridViewTextBoxColumn15.Name = "DataGridViewTextBoxColumn15"
+        Me.DataGridViewTextBoxColumn15.Visible = ykcndzuzj.kudzhoibe(1379054386) <> 0
+        Me.DataGridViewTextBoxColumn15.Width = zooulscnu.oxlrripkr(1436243052)
+        Me.DataGridViewTextBoxColumn16.HeaderText = "Texto extra1"
+        Me.DataGridViewTextBoxColumn16.Name = "DataGridViewTextBoxColumn16"
+        Me.DataGridViewTextBoxColumn16.Visible = laqfajaig.wxeacymuk(-1240635966) <> 0
+        Me.DataGridViewTextBoxColumn17.HeaderText = "Texto extra2"
+        Me.DataGridViewTextBoxColumn17.Name = "DataGridViewTextBoxColumn17"
+        Me.DataGridViewTextBoxColumn17.Visible = qkwryqitl.qfczaleax(-774704023) <> 0
+        Me.DataGridViewTextBoxColumn18.HeaderText = "Texto extra3"
+        Me.DataGridViewTextBoxColumn18.Name = "DataGridViewTextBoxColumn18"
+        Me.DataGridViewTextBoxColumn18.Visible = lofnaqyri.wzbkwtuov(-1770518836) <> 0
+        Me.DataGridViewTextBoxColumn19.HeaderText = "Fecha Cliente"
+        Me.DataGridViewTextBoxColumn19.Name = "DataGridViewTextBoxColumn19"
+        Me.DataGridViewTextBoxColumn19.Visible = twphkqrjj.ufsijbety(-1842954714) <> 0
+        Me.DataGridViewTextBoxColumn20.HeaderText = "Importe extra1"
+        Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
+        Me.DataGridViewTextBoxColumn20.Visible = fkcuyphid.iqrplkqgt(-1887091258) <> 0
+        Me.DataGridViewTextBoxColumn21.HeaderText = "Importe extra2"
+        Me.DataGridViewTextBoxColumn21.Name = "DataGridViewTextBoxColumn21"
+        Me.DataGridViewTextBoxColumn21.Visible = shbqzqosw.ftfwgcxdk(1980270559) <> 0
+        Me.DataGridViewTextBoxColumn22.HeaderText = "Importe extra3"
+        Me.DataGridViewTextBoxColumn22.Name = "DataGridViewTextBoxColumn22"
+        Me.DataGridViewTextBoxColumn22.Visible = cyztmlkwi.rhjtxcryb(-467027499) <> 0
+        Me.DataGridViewTextBoxColumn23.HeaderText = "Importe extra4"
+        Me.DataGridViewTextBoxColumn23.Name = "DataGridViewTextBoxColumn23"
+        Me.DataGridViewTextBoxColumn23.Visible = fdyzikats.vadcbgeup(728661795) <> 0
+        Me.DataGridViewTextBoxColumn24.HeaderText = "Seg. Cont."
+        Me.DataGridViewTextBoxColumn24.Name = "DataGridViewTextBoxColumn24"
+        Me.DataGridViewTextBoxColumn24.Visible = mgpbjmkqz.sbcmgpbyn(985642727) <> 0
+        Me.DataGridViewTextBoxColumn25.HeaderText = "Observ."
+        Me.DataGridViewTextBoxColumn25.Name = "DataGridViewTextBoxColumn25"
+        Me.DataGridViewTextBoxColumn25.Visible = ypfozjagq.zxqudsvis(-1141490319) <> 0
+        Me.DataGridViewTextBoxColumn26.HeaderText = "idMov"
+        Me.DataGridViewTextBoxColumn26.Name = "DataGridViewTextBoxColumn26"
+        Me.DataGridViewTextBoxColumn26.Visible = lickqikkb.rxjojqfgm(2058735781) <> 0
+        Me.pnlDivCap.BorderStyle = CType(kngnayqka.icaolijmn(1345040756), System.Windows.Forms.BorderStyle)
+        Me.pnlDivCap.Controls.Add(Me.Panel21)
+        Me.pnlDivCap.Controls.Add(Me.GroupBox5)
+        Me.pnlDivCap.Location = New System.Drawing.Point(zrdelbchs.xemmqopiq(765855765), ygtlissva.coetgspau(1334230896))
+        Me.pnlDivCap.Name = "pnlDivCap"
+        Me.pnlDivCap.Size = New System.Drawing.Size(uuwxrmrjp.xduvcsgqn(-1015849985), rgevveyxo.nnodjwwnm(971235247))
+        Me.pnlDivCap.TabIndex = usyfqvtun.hjcfynouq(1615622101)
+        Me.pnlDivCap.Visible = gwppfjxyr.bnuzfsvbs(378191688) <> 0
+        Me.Panel21.AutoSize = lofnaqyri.wzbkwtuov(-1770518837) <> 0
+        Me.Panel21.BackgroundImage = My.Resources.Resources.degradado2
+        Me.Panel21.BackgroundImageLayout = CType(aijtxtbxh.ggrulbyao(655310403), System.Windows.Forms.ImageLayout)
+        Me.Panel21.Controls.Add(Me.Label41)
+        Me.Panel21.Controls.Add(Me.ToolStrip8)
+        Me.Panel21.Location = New System.Drawing.Point(agkdwgdrj.bbllbjhff(536728308), zdvtejamj.aswkjhhaf(1992141290))
+        Me.Panel21.Name = "Panel21"
+        Me.Panel21.Size = New System.Drawing.Size(ybjyfsxvj.soirotqrw(-760658107), tqgeethxt.qmoqubggu(-773507910))
+        Me.Panel21.TabIndex = uuwxrmrjp.xduvcsgqn(-1015850284)
+        Me.Label41.BackColor = System.Drawing.Color.Transparent
+        Me.Label41.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, CType(imrakrpmo.qvtpewkse(1127107970), System.Drawing.FontStyle), CType(vpnvhxyjy.xgigdsezk(989559386), System.Drawing.GraphicsUnit), CType(rmwmzeytt.kbmvfdysg(-508456451), Byte))
+        Me.Label41.ForeColor = System.Drawing.Color.SteelBlue
+        Me.Label41.Location = New System.Drawing.Point(zrdelbchs.xemmqopiq(765856555), tqgeethxt.qmoqubggu(-773507875))
+        Me.Label41.Name = "Label41"
+        Me.Label41.Size = New System.Drawing.Size(kmfnqqauy.edkuklpgq(-1413002740), zooihptfx.jfavazaqv(-1682431735))
+        Me.Label41.TabIndex = vpnvhxyjy.xgigdsezk(989559383)
+        Me.Label41.Text = "Div. por Capacidad"
+        Me.ToolStrip8.BackColor = System.Drawing.Color.Transparent
+        Me.ToolStrip8.BackgroundImageLayout = CType(imrakrpmo.qvtpewkse(1127107980), System.Windows.Forms.ImageLayout)
+        Me.ToolStrip8.GripStyle = CType(ishhkkcaz.lhltnukbr(1728244671), System.Windows.Forms.ToolStripGripStyle)
+        Me.ToolStrip8.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton9, Me.tsbCanDiv, Me.ToolStripSeparator9})
+        Me.ToolStrip8.Location = New System.Drawing.Point(chcismzbv.cvghyngyd(-165766669), aijtxtbxh.ggrulbyao(655310412))
+        Me.ToolStrip8.Name = "ToolStrip8"
+        Me.ToolStrip8.Size = New System.Drawing.Size(zdvtejamj.aswkjhhaf(1992140828), dubiwluin.ptufntlqk(-655807719))
+        Me.ToolStrip8.TabIndex = hndugjphd.qtecqtrso(13660311)
+        Me.ToolStrip8.Text = "ToolStrip8"
+        Me.ToolStripButton9.BackgroundImageLayout = CType(qrbkhswxc.nnvkfffoj(981906639), System.Windows.Forms.ImageLayout)
+        Me.ToolStripButton9.Enabled = usyfqvtun.hjcfynouq(1615621639) <> 0
+        Me.ToolStripButton9.Image = My.Resources.Resources.si
+        Me.ToolStripButton9.ImageAlign = CType(kngnayqka.icaolijmn(1345040757), System.Drawing.ContentAlignment)
+        Me.ToolStripButton9.ImageScaling = CType(agkdwgdrj.bbllbjhff(536728308), System.Windows.Forms.ToolStripItemImageScaling)
+        Me.ToolStripButton9.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.ToolStripButton9.Size = New System.Drawing.Size(htxtbqrpb.xomkorlwh(-727166047), iupgjntqt.jefbrghqi(-81437713))
+        Me.ToolStripButton9.Text = "Aceptar"
+        Me.ToolStripButton9.TextImageRelation = CType(rmwmzeytt.kbmvfdysg(-508456450), System.Windows.Forms.TextImageRelation)
+        Me.tsbCanDiv.Image = My.Resources.Resources.cross
+        Me.tsbCanDiv.ImageAlign = CType(lickqikkb.rxjojqfgm(2058735783), System.Drawing.ContentAlignment)
+        Me.tsbCanDiv.ImageScaling = CType(xdgeowhfl.jkaqnveft(-1705517156), System.Windows.Forms.ToolStripItemImageScaling)
+        Me.tsbCanDiv.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbCanDiv.Name = "tsbCanDiv"
+        Me.tsbCanDiv.Size = New System.Drawing.Size(yqsjjmwcj.jgahqudth(1768944555), ztlgmfqzt.dadjpqgpa(1470719625))
+        Me.tsbCanDiv.Text = "Cancelar"
+        Me.tsbCanDiv.TextAlign = CType(hkyczvsil.oszobgsjq(-663922867), System.Drawing.ContentAlignment)
+        Me.tsbCanDiv.TextImageRelation = CType(iraoqpexb.qhuvonmxn(-1885195401), System.Windows.Forms.TextImageRelation)
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripSeparator9.Size = New System.Drawing.Size(vzctcqygi.fbswqwork(-1024661585), pytdnaxrh.bstagbpio(-415995971))
+        Me.GroupBox5.BackColor = System.Drawing.Color.White
+        Me.GroupBox5.Controls.Add(Me.btnAcepDiv)
+        Me.GroupBox5.Controls.Add(Me.rdbDivOrd)
+        Me.GroupBox5.Controls.Add(Me.rdbPzaOrd)
+        Me.GroupBox5.Controls.Add(Me.Label42)
+        Me.GroupBox5.Controls.Add(Me.txtDivCant)
+        Me.GroupBox5.Controls.Add(Me.Label40)
+        Me.GroupBox5.Controls.Add(Me.txtDivPart)
+        Me.GroupBox5.Controls.Add(Me.dgvDivPart)
+        Me.GroupBox5.Location = New System.Drawing.Point(npshqgdiq.qerpbwpkb(-1697580971), jxsdbyehp.ogsokovqt(-1011542937))
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Size = New System.Drawing.Size(vymebawbs.tfeshxlni(677336944), yptghjfhg.cayauceqa(-925944537))
+        Me.GroupBox5.TabIndex = junpqpovm.chyicbmao(-594934818)
+        Me.GroupBox5.TabStop = vymebawbs.tfeshxlni(677336987) <> 0
+        Me.btnAcepDiv.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.btnAcepDiv.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.btnAcepDiv.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.btnAcepDiv.Image = CType(resources.GetObject("btnAcepDiv.Image"), System.Drawing.Image)
+        Me.btnAcepDiv.ImageAlign = CType(snrktospe.hfrhdpcnj(688728968), System.Drawing.ContentAlignment)
+        Me.btnAcepDiv.Location = New System.Drawing.Point(zdvtejamj.aswkjhhaf(1992141172), ybjyfsxvj.soirotqrw(-760658356))
+        Me.btnAcepDiv.Name = "btnAcepDiv"
+        Me.btnAcepDiv.Size = New System.Drawing.Size(ztlgmfqzt.dadjpqgpa(1470719658), fjcgwoszf.fhuxbfaga(1870152370))
+        Me.btnAcepDiv.TabIndex = dubiwluin.ptufntlqk(-655807772)
+        Me.btnAcepDiv.Text = "Calcular"
+        Me.btnAcepDiv.TextAlign = CType(lbjcdxwky.iojbmeisp(-1359512790), System.Drawing.ContentAlignment)
+        Me.btnAcepDiv.UseVisualStyleBackColor = vsabessao.pinbhzjnx(-662823091) <> 0
+        Me.rdbDivOrd.AutoSize = vpnvhxyjy.xgigdsezk(989559384) <> 0
+        Me.rdbDivOrd.Location = New System.Drawing.Point(yptghjfhg.cayauceqa(-925947149), aqvmbadwl.ulihbavez(-424346051))
+        Me.rdbDivOrd.Name = "rdbDivOrd"
+        Me.rdbDivOrd.Size = New System.Drawing.Size(ypfozjagq.zxqudsvis(-1141490458), meryshpus.qtgevcvhy(-1968411732))
+        Me.rdbDivOrd.TabIndex = qqmdtofun.vvtcmzazb(-1847870155)
+        Me.rdbDivOrd.TabStop = aqvmbadwl.ulihbavez(-424346101) <> 0
+        Me.rdbDivOrd.Text = "División de orden"
+        Me.rdbDivOrd.UseVisualStyleBackColor = npshqgdiq.qerpbwpkb(-1697580970) <> 0
+        Me.rdbPzaOrd.AutoSize = yqsjjmwcj.jgahqudth(1768944483) <> 0
+        Me.rdbPzaOrd.Checked = mgpbjmkqz.sbcmgpbyn(985642726) <> 0
+        Me.rdbPzaOrd.Location = New System.Drawing.Point(bmmibyune.klwsjprpb(-1491482056), dmqjuzmzl.fcgpgfnpb(-400113126))
+        Me.rdbPzaOrd.Name = "rdbPzaOrd"
+        Me.rdbPzaOrd.Size = New System.Drawing.Size(nmsvoutmz.mpcauaset(1225170327), ytsgujnjf.iwhuxvmyb(2139484847))
+        Me.rdbPzaOrd.TabIndex = bmmibyune.klwsjprpb(-1491481944)
+        Me.rdbPzaOrd.TabStop = kwdepctcq.buqiowzgc(-890897426) <> 0
+        Me.rdbPzaOrd.Text = "Piezas por orden"
+        Me.rdbPzaOrd.UseVisualStyleBackColor = ybjyfsxvj.soirotqrw(-760658537) <> 0
+        Me.Label42.AutoSize = fdyzikats.vadcbgeup(728661794) <> 0
+        Me.Label42.BackColor = System.Drawing.Color.Transparent
+        Me.Label42.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label42.Location = New System.Drawing.Point(zooulscnu.oxlrripkr(1436242996), zrnuubnfo.hruzatmcl(-1650827496))
+        Me.Label42.Name = "Label42"
+        Me.Label42.Size = New System.Drawing.Size(ygtlissva.coetgspau(1334230717), vzctcqygi.fbswqwork(-1024661592))
+        Me.Label42.TabIndex = vzctcqygi.fbswqwork(-1024661550)
+        Me.Label42.Text = "Unidades"
+        Me.txtDivCant.Enabled = jxsdbyehp.ogsokovqt(-1011542909) <> 0
+        Me.txtDivCant.Location = New System.Drawing.Point(ypfozjagq.zxqudsvis(-1141490497), cgtelwjhp.ztopjsrwa(1654686984))
+        Me.txtDivCant.Name = "txtDivCant"
+        Me.txtDivCant.Size = New System.Drawing.Size(ytsgujnjf.iwhuxvmyb(2139484914), ytsgujnjf.iwhuxvmyb(2139484840))
+        Me.txtDivCant.TabIndex = ypfozjagq.zxqudsvis(-1141490337)
+        Me.txtDivCant.TextAlign = CType(fjcgwoszf.fhuxbfaga(1870152362), System.Windows.Forms.HorizontalAlignment)
+        Me.Label40.AutoSize = lbjcdxwky.iojbmeisp(-1359512725) <> 0
+        Me.Label40.BackColor = System.Drawing.Color.Transparent
+        Me.Label40.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label40.Location = New System.Drawing.Point(vpnvhxyjy.xgigdsezk(989559367), zncolakzc.uyxyshhda(-2086212400))
+        Me.Label40.Name = "Label40"
+        Me.Label40.Size = New System.Drawing.Size(zncolakzc.uyxyshhda(-2086212394), fjcgwoszf.fhuxbfaga(1870152358))
+        Me.Label40.TabIndex = gyhfhztis.akbhrjovg(778014419)
+        Me.Label40.Text = "Cantidad"
+        Me.txtDivPart.Location = New System.Drawing.Point(zooihptfx.jfavazaqv(-1682431717), whzzjuxqg.lwqakojyc(-218803933))
+        Me.txtDivPart.MaxLength = jxsdbyehp.ogsokovqt(-1011542903)
+        Me.txtDivPart.Name = "txtDivPart"
+        Me.txtDivPart.Size = New System.Drawing.Size(fdyzikats.vadcbgeup(728661877), vzctcqygi.fbswqwork(-1024661551))
+        Me.txtDivPart.TabIndex = iraoqpexb.qhuvonmxn(-1885195413)
+        Me.txtDivPart.TextAlign = CType(kwdepctcq.buqiowzgc(-890897426), System.Windows.Forms.HorizontalAlignment)
+        Me.dgvDivPart.AllowUserToAddRows = laqfajaig.wxeacymuk(-1240635966) <> 0
+        Me.dgvDivPart.AllowUserToDeleteRows = zooihptfx.jfavazaqv(-1682431639) <> 0
+        Me.dgvDivPart.AllowUserToResizeColumns = usyfqvtun.hjcfynouq(1615621639) <> 0
+        Me.dgvDivPart.AllowUserToResizeRows = rgbzdlglu.wqeawviae(1008511638) <> 0
+        Me.dgvDivPart.BackgroundColor = System.Drawing.Color.White
+        Me.dgvDivPart.BorderStyle = CType(enyrqfxnx.wtdszdmay(-1530033553), System.Windows.Forms.BorderStyle)
+        DataGridViewCellStyle40.Alignment = CType(ykcndzuzj.kudzhoibe(1379054384), System.Windows.Forms.DataGridViewContentAlignment)
+        DataGridViewCellStyle40.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle40.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType(rytkzkahk.kzbkicogf(1200557369), System.Drawing.FontStyle), CType(lickqikkb.rxjojqfgm(2058735782), System.Drawing.GraphicsUnit), CType(snrktospe.hfrhdpcnj(688729016), Byte))
+        DataGridViewCellStyle40.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle40.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle40.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle40.WrapMode = CType(rgevveyxo.nnodjwwnm(971234951), System.Windows.Forms.DataGridViewTriState)
+        Me.dgvDivPart.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle40
+        Me.dgvDivPart.ColumnHeadersHeightSizeMode = CType(lofnaqyri.wzbkwtuov(-1770518838), System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode)
+        Me.dgvDivPart.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Iclave, Me.Idescrip, Me.Iident})
+        DataGridViewCellStyle41.Alignment = CType(gegohrhmu.tqzpdwrxj(658301737), System.Windows.Forms.DataGridViewContentAlignment)
+        DataGridViewCellStyle41.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle41.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType(uigeejoyx.kcujcruas(1693078362), System.Drawing.FontStyle), CType(yptghjfhg.cayauceqa(-925947276), System.Drawing.GraphicsUnit), CType(enyrqfxnx.wtdszdmay(-1530033559), Byte))
+        DataGridViewCellStyle41.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle41.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle41.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle41.WrapMode = CType(whzzjuxqg.lwqakojyc(-218803899), System.Windows.Forms.DataGridViewTriState)
+        Me.dgvDivPart.DefaultCellStyle = DataGridViewCellStyle41
+        Me.dgvDivPart.Location = New System.Drawing.Point(rgbzdlglu.wqeawviae(1008511723), lbjcdxwky.iojbmeisp(-1359512790))
+        Me.dgvDivPart.MultiSelect = bmmibyune.klwsjprpb(-1491481980) <> 0
+        Me.dgvDivPart.Name = "dgvDivPart"
+        DataGridViewCellStyle42.Alignment = CType(myugogojf.cjsbwnqxs(160376476), System.Windows.Forms.DataGridViewContentAlignment)
+        DataGridViewCellStyle42.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle42.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType(rykqojrez.hpftnsmwm(259892318), System.Drawing.FontStyle), CType(zzaljqypb.zoqjpvjea(1750319271), System.Drawing.GraphicsUnit), CType(wzzyrgmmz.evoggrnms(961733068), Byte))
+        DataGridViewCellStyle42.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle42.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle42.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle42.WrapMode = CType(cyztmlkwi.rhjtxcryb(-467027500), System.Windows.Forms.DataGridViewTriState)
+        Me.dgvDivPart.RowHeadersDefaultCellStyle = DataGridViewCellStyle42
+        Me.dgvDivPart.RowHeadersVisible = iazawbref.rmfciayff(912553194) <> 0
+        Me.dgvDivPart.ScrollBars = CType(fkcuyphid.iqrplkqgt(-1887091264), System.Windows.Forms.ScrollBars)
+        Me.dgvDivPart.SelectionMode = CType(ygtlissva.coetgspau(1334230625), System.Windows.Forms.DataGridViewSelectionMode)
+        Me.dgvDivPart.Size = New System.Drawing.Size(lofnaqyri.wzbkwtuov(-1770518555), rmwmzeytt.kbmvfdysg(-508456340))
+        Me.dgvDivPart.StandardTab = ztlgmfqzt.dadjpqgpa(1470719727) <> 0
+        Me.dgvDivPart.TabIndex = iazawbref.rmfciayff(912553190)
+        Me.Iclave.DataPropertyName = "clave"
+        Me.Iclave.HeaderText = "Partidas"
+        Me.Iclave.Name = "Iclave"
+        Me.Iclave.ReadOnly = hehpvyadq.tdtsddlfc(-266542219) <> 0
+        Me.Iclave.Resizable = CType(imrakrpmo.qvtpewkse(1127107971), System.Windows.Forms.DataGridViewTriState)
+        Me.Iclave.SortMode = CType(xdgeowhfl.jkaqnveft(-1705517156), System.Windows.Forms.DataGridViewColumnSortMode)
+        Me.Iclave.Width = uuwxrmrjp.xduvcsgqn(-1015850345)
+        Me.Idescrip.AutoSizeMode = CType(ttzgdebbm.pmerwxdqx(-176427738), System.Windows.Forms.DataGridViewAutoSizeColumnMode)
+        Me.Idescrip.DataPropertyName = "descrip"
+        DataGridViewCellStyle43.Alignment = CType(htxtbqrpb.xomkorlwh(-727166035), System.Windows.Forms.DataGridViewContentAlignment)
+        Me.Idescrip.DefaultCellStyle = DataGridViewCellStyle43
+        Me.Idescrip.HeaderText = "Cantidad"
+        Me.Idescrip.Name = "Idescrip"
+        Me.Idescrip.ReadOnly = qrbkhswxc.nnvkfffoj(981906637) <> 0
+        Me.Idescrip.Resizable = CType(nmsvoutmz.mpcauaset(1225169965), System.Windows.Forms.DataGridViewTriState)
+        Me.Idescrip.SortMode = CType(twphkqrjj.ufsijbety(-1842954714), System.Windows.Forms.DataGridViewColumnSortMode)
+        Me.Iident.DataPropertyName = "ident"
+        Me.Iident.HeaderText = "ident"
+        Me.Iident.Name = "Iident"
+        Me.Iident.Visible = zooihptfx.jfavazaqv(-1682431639) <> 0
+        Me.pnlFormulas.BorderStyle = CType(ojdzsvdcz.aysxhdxrt(-364870842), System.Windows.Forms.BorderStyle)
+        Me.pnlFormulas.Controls.Add(Me.Panel18)
+        Me.pnlFormulas.Controls.Add(Me.GroupBox6)
+    End Sub
+
+End Class

@@ -121,6 +121,7 @@ Public Class CLSDocumento
             Documento.aGasto1 = 0
             Documento.aGasto2 = 0
             Documento.aGasto3 = 0
+            Documento.aCodConcepto = Me.lCodConcepto : Documento.aSerie = Me.lSerie : Documento.aFecha = Me.lFecha : Documento.aCodigoCteProv = lCodCteProv : Documento.aCodigoAgente = lCodAgente : Documento.aReferencia = lReferencia : Documento.aNumMoneda = lMoneda
 
             enconder.GetBytes(lCodConcepto, 0, lCodConcepto.Length, LlaveDocto.aCodConcepto, 0)
             enconder.GetBytes(lSerie, 0, lSerie.Length, LlaveDocto.aSerie, 0)

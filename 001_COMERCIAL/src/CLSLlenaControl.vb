@@ -125,7 +125,7 @@ Dim IDate As Date
     ''' Enter also sends TAB to move focus on; the Enter key itself is not marked handled. Any other
     ''' key is refused once the text reaches Longitud.
     ''' </summary>
-    Public Sub Letras(ByVal caracter As System.Windows.Forms.KeyPressEventArgs, ByVal Control As System.Windows.Forms.TextBox, ByVal Longitud As Integer)
+    Public Sub Letras(ByVal caracter As System.Windows.Forms.KeyPressEventArgs, ByVal Control As System.Windows.Forms.TextBox, Optional ByVal Longitud As Integer = 32767)
         If caracter.KeyChar = ChrW(Keys.Enter) Then
             SendKeys.Send("{TAB}")
         End If
@@ -146,7 +146,7 @@ Dim IDate As Date
     ''' digits. Example: Longitud 10 and nDecimales 2 give 7 integer digits, the point and 2
     ''' decimals.
     ''' </summary>
-    Public Sub numeros(ByVal numero As System.Windows.Forms.KeyPressEventArgs, ByVal Control As System.Windows.Forms.TextBox, ByVal Longitud As Integer, ByVal nDecimales As Integer)
+    Public Sub numeros(ByVal numero As System.Windows.Forms.KeyPressEventArgs, ByVal Control As System.Windows.Forms.TextBox, Optional ByVal Longitud As Integer = 32767, Optional ByVal nDecimales As Integer = 0)
         If numero.KeyChar = ChrW(Keys.Back) Then
             SendKeys.Send("{delete}")
             Exit Sub
@@ -239,7 +239,7 @@ Dim IDate As Date
     ''' Accepts digits only. Other keys are replaced by the Escape character rather than marked
     ''' handled.
     ''' </summary>
-    Public Sub Enteros(ByVal numero As System.Windows.Forms.KeyPressEventArgs, ByVal Control As System.Windows.Forms.TextBox, ByVal Longitud As Integer)
+    Public Sub Enteros(ByVal numero As System.Windows.Forms.KeyPressEventArgs, ByVal Control As System.Windows.Forms.TextBox, Optional ByVal Longitud As Integer = 32767)
         If numero.KeyChar = ChrW(Keys.Enter) Then
             SendKeys.Send("{TAB}")
         End If
@@ -288,7 +288,7 @@ Dim IDate As Date
     ''' </summary>
     Public Function IdentUnico() As String
         Dim Fecha As Date = FechaServer()
-        Dim Cadena As String = Day(Fecha) & Month(Fecha) & Year(Fecha) & Hour(Fecha) & Minute(Fecha) & Second(Fecha) & Fecha.Millisecond
+        Dim Cadena As String = DateAndTime.Day(Fecha) & Month(Fecha) & Year(Fecha) & Hour(Fecha) & Minute(Fecha) & Second(Fecha) & Fecha.Millisecond
         Dim resp As String = Hex(Cadena)
         Return resp
     End Function
@@ -350,7 +350,7 @@ Dim IDate As Date
     ''' tipoMsn 0 is info, 1 alert, 2 error and 3 loading. Any other value only resets the font. An
     ''' empty message hides the picture.
     ''' </summary>
-    Public Sub Mensaje(ByRef lblMsn As Label, ByRef picMsn As PictureBox, ByVal mensaje As String, ByVal tipoMsn As Short)
+    Public Sub Mensaje(ByRef lblMsn As Label, ByRef picMsn As PictureBox, Optional ByVal mensaje As String = "", Optional ByVal tipoMsn As Short = 0)
         lblMsn.Font = New Font("Arial", 10, FontStyle.Regular)
         If mensaje = "" Then
             lblMsn.Text = ""
@@ -452,7 +452,7 @@ Dim IDate As Date
     ''' valor False enables the form's top-level controls and True disables them. pnlMsg is skipped
     ''' so status messages stay visible. The control box follows the same switch.
     ''' </summary>
-    Public Sub BloqueaControl(ByVal frm As Form, ByVal valor As Boolean)
+    Public Sub BloqueaControl(ByVal frm As Form, Optional ByVal valor As Boolean = True)
         For Each ctlPro As Control In frm.Controls
             If ctlPro.Name <> "pnlMsg" Then
                 If valor = 0 Then

@@ -4,9 +4,10 @@ Imports System.Windows.Forms
 Imports COMERCIAL.ServidorPRINOVIO
 
 Public Class CLSdevuelveDts
-    Public Function DevuelveDTS(ByVal campos As String, ByVal tabla As String, ByVal condicion As String, Optional ByVal estatus As Byte = 0) As DataSet
+    Public Function DevuelveDTS(ByVal campos As String, ByVal tabla As String, Optional ByVal condicion As String = "", Optional ByVal estatus As Byte = 0) As DataSet
         ' , estatus,0 = sucursal, estatus, 1 = Matriz
-        Dim dbcon As New OleDbConnection
+        ' Enmienda: el OleDbConnection se toma sólo en la ruta FoxPro (Mono no puede construirlo).
+        Dim dbcon As OleDbConnection = Nothing
         Dim Nvodts As New DataSet
 
         Try
@@ -59,7 +60,8 @@ Public Class CLSdevuelveDts
                 If estatus = 1 Then
                     sqlcomm = "SELECT " & campos & " From " & tabla & " " & condicion
                 Else
-                    sqlcomm = campos & " From " & tabla & " " & condicion
+                    ' Enmienda: el SELECT faltaba en la ruta SQL salvo con estatus = 1; ningún llamador lo pone en campos.
+                    sqlcomm = "SELECT " & campos & " From " & tabla & " " & condicion
                 End If
 
                 sqlcomm = "SET TRANSACTION ISOLATION LEVEL READ UNCOMMITTED;" & Chr(13) & sqlcomm
@@ -78,7 +80,7 @@ Public Class CLSdevuelveDts
         Catch exc As OleDbException
             MessageBox.Show(exc.Message)
         Finally
-            dbcon.Close()
+            If dbcon IsNot Nothing Then dbcon.Close()
             OdbConnection.SQLConnection.Close()
         End Try
 
@@ -117,7 +119,7 @@ Public Class CLSdevuelveDts
         End If
     End Function
 
-    Public Function DevuelveValor(ByVal campos As String, ByVal tabla As String, ByVal condicion As String, Optional ByVal opcion As String = "S") As String
+    Public Function DevuelveValor(ByVal campos As String, ByVal tabla As String, Optional ByVal condicion As String = "", Optional ByVal opcion As String = "S") As String
         'DevolverValor del Store Procedure que le mandemos
         Dim Resul As System.Data.DataTable
         Dim valor As String = ""

@@ -1,9 +1,4 @@
 Partial Public Class ClsFuncionesTK
-    Public ReadOnly Property _listaProc As List(Of ClsConceptosCos)
-        Get
-            Return listaProc
-        End Get
-    End Property
     Public Function dCostoMP(ByVal sIdProd As String, ByVal sCodAlm As String) As Double
         Dim dCosto As Double
         Dim sTipoCosteo As String

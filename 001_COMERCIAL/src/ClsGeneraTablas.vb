@@ -16,7 +16,8 @@ Public Class ClsGeneraTablas
     ''' </summary>
     Dim appPath As String = Application.StartupPath & "\ReportesPRINOVIO\"
     Dim StrRutaDatosAnt As String = StrRutaDatos
-    Dim OleDbConexion As New OleDbConnection
+    ' Enmienda: sin New; Mono no construye un OleDbConnection. existeTabla le asigna el de CreaConnection.
+    Dim OleDbConexion As OleDbConnection
 
 
     ''' <summary>

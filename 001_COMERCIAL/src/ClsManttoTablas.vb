@@ -41,7 +41,8 @@ Public Class ClsManttoTablas
 
 
     Sub operacion(ByVal cadena As String)
-        Dim conn As OleDbConnection = New OleDbConnection
+        ' Enmienda: el OleDbConnection se toma sólo en la ruta FoxPro (Mono no puede construirlo).
+        Dim conn As OleDbConnection = Nothing
         Dim connSQL As SqlConnection = New SqlConnection
         Dim bandera As String = ""
         Dim objData As New RegistroAdminPaq
@@ -86,7 +87,7 @@ Public Class ClsManttoTablas
         Catch errores As FaultException(Of ErrorPRINOVIO)
             MessageBox.Show(errores.Detail.Mensaje)
         Finally
-            conn.Close()
+            If conn IsNot Nothing Then conn.Close()
             connSQL.Close()
 
         End Try

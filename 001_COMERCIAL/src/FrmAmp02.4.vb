@@ -9,7 +9,6 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class FrmAmp02
     Inherits System.Windows.Forms.Form
 
-    Private Property bsMPS As BindingSource
 
 #Region "Devuelve DTS"
 

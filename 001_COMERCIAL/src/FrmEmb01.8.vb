@@ -5,10 +5,6 @@ Imports System.Drawing.Printing
 Partial Public Class FrmEmb01
     Inherits System.Windows.Forms.Form
 
-    Dim IClsConfiguraControl As CLSConfiguraControl,
-    IClsDevuelveDts As CLSdevuelveDts,
-    IClsLlenaControl As CLSLlenaControl,
-    IClsManttoTablas As ClsManttoTablas
 
 
     ''' <summary>

@@ -33,7 +33,8 @@ Public Class FrmGen001_Empresas
 
     ' -----------------------------
     Dim dtsEnlaza As DataSet
-    Dim ConexionOleDb As New OleDbConnection
+    ' Enmienda: sin New; Mono no construye un OleDbConnection y nada lo abre aquí.
+    Dim ConexionOleDb As OleDbConnection
 
     Dim StrCadRuta As String
 
@@ -262,7 +263,7 @@ Public Class FrmGen001_Empresas
                 If OdbConnection.bFrmEmpresa = True Then
 
 
-                    ConexionOleDb.Dispose()
+                    If ConexionOleDb IsNot Nothing Then ConexionOleDb.Dispose()
                     Funciones_Globales.rushSK.Destruir()
                 Else
                     OdbConnection.CreaConnection(FrmPrincipal.PRutaEmpresa, OdbConnection.sTipoSistema)

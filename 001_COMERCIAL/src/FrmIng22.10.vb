@@ -239,13 +239,6 @@ Partial Public Class FrmIng22
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The invariant culture keeps '.' as the decimal mark inside SQL text. Example: 1234.5 stays
-    ''' "1234.5" even under a comma-decimal culture. DBNull cannot convert and throws.
-    ''' </summary>
-    Private Function ValorNumerico(valor As Object) As String
-        Return Convert.ToDecimal(valor).ToString(CultureInfo.InvariantCulture)
-    End Function
 
 
 End Class

@@ -133,25 +133,6 @@ Partial Public Class FrmPln03
     Dim lOrdProd As New List(Of String)
     Dim incidencia As Integer = &HFFFFFFFFF2599B53
 
-    ''' <summary>
-    ''' Dates and hours of a maintenance period are kept as strings, so any comparison or ordering
-    ''' on them is textual, not chronological.
-    ''' </summary>
-    Structure mantto
-        Dim Mantto As String
-        Dim Descripcion As String
-        Dim Tipo As String
-        Dim Linea As String
-        Dim FechaIni As String
-        Dim FechaFin As String
-        Dim HoraIni As String
-        Dim HoraFin As String
-        Dim IdMoldeInicio As String
-        Dim IdMaquinaInicio As String
-        Dim Maquina As String
-        Dim Molde As String
-
-    End Structure
 
     ''' <summary>
     ''' VB array bounds are inclusive, so &amp;H69 is the upper index and the array holds &amp;H69 +

@@ -104,19 +104,20 @@ Module Funciones_Globales
         Return s
     End Function
     ''' <summary>
-    ''' "AdminPAQ" gets 1/0 for SQL Server. Every other system type gets the FoxPro logical literals
-    ''' .T./.F.
+    ''' "AdminPAQ" (FoxPro) gets the logical literals .T./.F. Every other system type gets 1/0 for
+    ''' SQL Server.
     ''' </summary>
     Public Function ValorFoxPro(b As Boolean) As String
+        ' Enmienda: "AdminPAQ" es la ruta FoxPro, como lo lee el resto del código (estaba invertido).
         If b Then
             'Comparacion Provisional
-            If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ValorFoxPro = ".T."
             Else
                 ValorFoxPro = "1"
             End If
         Else
-            If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ValorFoxPro = ".F."
             Else
                 ValorFoxPro = "0"

@@ -32,8 +32,9 @@ Module OdbConnection
     Public sTransac As String = Nothing
     Public iIdMov As Integer
     ''' <summary>
-    ''' Only the exact text "AdminPAQ" selects the SQL Server path. While this is still Nothing it
-    ''' compares as an empty string, so it takes the FoxPro path.
+    ''' Only the exact text "AdminPAQ" selects the FoxPro path (OleDb); every other type selects
+    ''' SQL Server. While this is still Nothing it compares as an empty string, so it takes the SQL
+    ''' Server path.
     ''' </summary>
     Public sTipoSistema As String = Nothing
     Public sCodProv As New List(Of String)
@@ -62,20 +63,23 @@ Module OdbConnection
     Public bFrmEmpresa As Byte = Nothing
     Public buscaF3 As Byte = 0
     'esta funcion creara una instancia que se almacenaera en una propiedad
-    Public ODBConnection As New OleDb.OleDbConnection
+    ' Enmienda: sin New; Mono no construye un OleDbConnection y, como campo del módulo, impedía
+    ' cargar OdbConnection en toda ruta. Se crea en CreaConnection, sólo en la ruta FoxPro.
+    Public ODBConnection As OleDb.OleDbConnection
     Public SQLConnection As New SqlClient.SqlConnection
     Public SQLConnection2 As New SqlClient.SqlConnection
 
     ''' <summary>
-    ''' Builds the connections but does not open them. For "AdminPAQ", RUTADATOS is the catalog
-    ''' name, and sInstancia, sUsuario and sPassword must be set beforehand. Two separate SQL
-    ''' connections use the same string, so one can be in use while the other runs another command.
-    ''' On the other path RUTADATOS is the FoxPro data source path. ODBConnection is always
-    ''' returned, even on the SQL path.
+    ''' Builds the connections but does not open them. For "AdminPAQ", RUTADATOS is the FoxPro data
+    ''' source path. On the other types RUTADATOS is the catalog name, and sInstancia, sUsuario and
+    ''' sPassword must be set beforehand. Two separate SQL connections use the same string, so one
+    ''' can be in use while the other runs another command. ODBConnection is always returned
+    ''' (Nothing on the SQL path).
     ''' </summary>
     Public Function CreaConnection(RUTADATOS As String, ByRef sTipoSystem As String)
 
-        If sTipoSystem <> "AdminPAQ" Then
+        ' Enmienda: "AdminPAQ" es la ruta FoxPro, como lo lee el resto del código (estaba invertido).
+        If sTipoSystem = "AdminPAQ" Then
             ODBConnection = New OleDb.OleDbConnection("Provider=VFPOLEDB.1;Data Source=" & RUTADATOS & ";mode=share deny Read;BackGroudFetch=Yes")
         Else
             SQLConnection = New SqlClient.SqlConnection("Data Source=" & sInstancia & ";Initial Catalog=" & RUTADATOS & ";User Id=" & sUsuario & ";Password=" & sPassword)

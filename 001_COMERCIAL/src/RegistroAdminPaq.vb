@@ -155,7 +155,7 @@ Public Class RegistroAdminPaq
         Return sResultado
     End Function
 
-    Private Function Desencriptar(ByVal texto As String) As String
+    Friend Function Desencriptar(ByVal texto As String) As String
         If (Trim(texto) = "") Then
             Return ""
         Else

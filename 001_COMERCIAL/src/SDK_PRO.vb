@@ -84,4 +84,125 @@ Public Class SDK_PRO
         Dim Unit As String
     End Structure
 
+    ''' <summary>
+    ''' Costo de un producto: promedio de los costos unitarios (CostPrice) de sus partidas en
+    ''' documentos no cancelados, ponderado por cantidad; sin partidas con costo, el CostPrice de
+    ''' orgProduct; 0 si el producto no existe.
+    ''' </summary>
+    Public Shared Function GetProductCost(ByVal productId As Integer) As Double
+        Dim dt As DataTable = ConsultaPRO("SELECT SUM(di.CostPrice * di.Quantity), SUM(di.Quantity) FROM docDocumentItem di " &
+                                          "INNER JOIN docDocument d ON d.DocumentID = di.DocumentID " &
+                                          "WHERE di.ProductID = @p0 AND di.CostPrice > 0 AND di.Quantity > 0 AND d.CancelledOn IS NULL", productId)
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(1)) AndAlso CDbl(dt.Rows(0)(1)) > 0 Then
+            Return CDbl(dt.Rows(0)(0)) / CDbl(dt.Rows(0)(1))
+        End If
+        dt = ConsultaPRO("SELECT CostPrice FROM orgProduct WHERE ProductID = @p0", productId)
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then Return CDbl(dt.Rows(0)(0))
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Da de alta el último documento de DataDocto (docDocument) con todos los movimientos de
+    ''' DataMovto (docDocumentItem, numerados en partida) en una transacción. Cada campo de las
+    ''' estructuras va a la columna de su nombre cuando la tabla la tiene. Devuelve el DocumentID
+    ''' (0 si falla) y vacía las dos listas, para que el siguiente documento no repita partidas.
+    ''' </summary>
+    Public Shared Function fAltaDoctoPROParcialTara(ByVal DataDocto As List(Of tDocumento), ByVal DataMovto As List(Of tMovimiento)) As Integer
+        If DataDocto Is Nothing OrElse DataDocto.Count = 0 Then Return 0
+        Dim docto As tDocumento = DataDocto(DataDocto.Count - 1)
+        Dim con As SqlClient.SqlConnection = OdbConnection.getConnectionSQL
+        Dim abrio As Boolean = con.State = ConnectionState.Closed
+        If abrio Then con.Open()
+        Dim tran As SqlClient.SqlTransaction = con.BeginTransaction
+        Try
+            Dim idDocto As Integer = SiguienteId(tran, "docDocument", "DocumentID")
+            Dim datos As Dictionary(Of String, Object) = Campos(docto)
+            datos("DocumentID") = idDocto
+            datos("DateDocument") = Date.Now
+            InsertaPRO(tran, "docDocument", datos)
+
+            Dim idPartida As Integer = SiguienteId(tran, "docDocumentItem", "DocumentItemID")
+            Dim iPartida As Integer = 0
+            If DataMovto IsNot Nothing Then
+                For Each mov As tMovimiento In DataMovto
+                    iPartida += 1
+                    datos = Campos(mov)
+                    datos("DocumentItemID") = idPartida + iPartida - 1
+                    datos("DocumentID") = idDocto
+                    datos("DocumentTypeID") = docto.DocumentTypeID
+                    datos("ModuleID") = docto.ModuleID
+                    datos("OwnedBusinessEntityID") = docto.OwnedBusinessEntityID
+                    datos("partida") = iPartida
+                    InsertaPRO(tran, "docDocumentItem", datos)
+                Next
+            End If
+            tran.Commit()
+            DataDocto.Clear()
+            If DataMovto IsNot Nothing Then DataMovto.Clear()
+            Return idDocto
+        Catch ex As Exception
+            tran.Rollback()
+            MessageBox.Show(ex.Message, "Error del SDK")
+            Return 0
+        Finally
+            If abrio Then con.Close()
+        End Try
+    End Function
+
+    Private Shared Function Campos(ByVal registro As Object) As Dictionary(Of String, Object)
+        Dim datos As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each campo As Reflection.FieldInfo In registro.GetType.GetFields
+            datos(campo.Name) = campo.GetValue(registro)
+        Next
+        Return datos
+    End Function
+
+    Private Shared Function SiguienteId(ByVal tran As SqlClient.SqlTransaction, ByVal tabla As String, ByVal columna As String) As Integer
+        Using cmd As New SqlClient.SqlCommand("SELECT MAX(" & columna & ") FROM " & tabla, tran.Connection, tran)
+            Dim valor As Object = cmd.ExecuteScalar
+            Return If(valor Is Nothing OrElse IsDBNull(valor), 0, CInt(valor)) + 1
+        End Using
+    End Function
+
+    ''' <summary>Inserta los valores cuyas columnas tiene la tabla; los demás se omiten.</summary>
+    Private Shared Sub InsertaPRO(ByVal tran As SqlClient.SqlTransaction, ByVal tabla As String, ByVal datos As Dictionary(Of String, Object))
+        Dim columnas As New List(Of String)
+        Using cmd As New SqlClient.SqlCommand("SELECT * FROM " & tabla & " WHERE 1=0", tran.Connection, tran)
+            Using lector As SqlClient.SqlDataReader = cmd.ExecuteReader
+                For i As Integer = 0 To lector.FieldCount - 1
+                    If datos.ContainsKey(lector.GetName(i)) Then columnas.Add(lector.GetName(i))
+                Next
+            End Using
+        End Using
+        Using cmd As New SqlClient.SqlCommand("", tran.Connection, tran)
+            Dim valores As New List(Of String)
+            For i As Integer = 0 To columnas.Count - 1
+                valores.Add("@p" & i)
+                cmd.Parameters.AddWithValue("@p" & i, If(datos(columnas(i)), DBNull.Value))
+            Next
+            cmd.CommandText = "INSERT INTO " & tabla & " (" & String.Join(", ", columnas) & ") VALUES (" & String.Join(", ", valores) & ")"
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function ConsultaPRO(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
+        Dim dt As New DataTable
+        Dim con As SqlClient.SqlConnection = OdbConnection.getConnectionSQL
+        Dim abrio As Boolean = con.State = ConnectionState.Closed
+        If abrio Then con.Open()
+        Try
+            Using cmd As New SqlClient.SqlCommand(sql, con)
+                For i As Integer = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
+                Using adaptador As New SqlClient.SqlDataAdapter(cmd)
+                    adaptador.Fill(dt)
+                End Using
+            End Using
+        Finally
+            If abrio Then con.Close()
+        End Try
+        Return dt
+    End Function
+
 End Class

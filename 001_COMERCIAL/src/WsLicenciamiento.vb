@@ -48,6 +48,31 @@ Public Module WsLicenciamiento
         Return s
     End Function
 
+    ''' <summary>
+    ''' Sends cuerpo as JSON to the route and returns the answer read as T. The login route is
+    ''' the one that gives the token, so no Authorization header is sent before there is one.
+    ''' </summary>
+    Public Function Post(Of T)(Usuario As Usuario, Ruta As String, cuerpo As Object) As T
+        Dim JsonText As String = ""
+        Try
+            Dim hc As New HttpClient
+            If Usuario.Token IsNot Nothing Then
+                hc.DefaultRequestHeaders.Add("Authorization", $"Bearer {Usuario.Token.Token_}")
+            End If
+            Dim contenido As New StringContent(JsonConvert.SerializeObject(cuerpo), System.Text.Encoding.UTF8, "application/json")
+            Dim resp As HttpResponseMessage = hc.PostAsync(New Uri(UrlBase & Ruta), contenido).Result
+            JsonText = resp.Content.ReadAsStringAsync.Result
+            resp.EnsureSuccessStatusCode()
+            Return JsonConvert.DeserializeObject(Of T)(JsonText)
+        Catch ex As Exception
+            If JsonText.Contains("""detail"":") Then
+                Dim vp As ValidationProblem = JsonConvert.DeserializeObject(Of ValidationProblem)(JsonText)
+                Throw New Exception(vp.Detail)
+            End If
+            Throw New Exception(If(JsonText = "", "No se puede conectar, revise su conexión a internet", JsonText), ex)
+        End Try
+    End Function
+
     Public Function ValidarToken(Usuario As Usuario) As Token
         If Usuario.Token Is Nothing OrElse Usuario.Token.FechaCaduca < Date.Now Then
             Call Usuarios.Login(Usuario)

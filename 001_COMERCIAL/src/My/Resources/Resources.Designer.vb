@@ -5385,5 +5385,42 @@ Namespace My.Resources
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
+
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property CncADT() As String
+            Get
+                Return ResourceManager.GetString("CncADT", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property CncAEN() As String
+            Get
+                Return ResourceManager.GetString("CncAEN", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property DBInsert() As String
+            Get
+                Return ResourceManager.GetString("DBInsert", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property zoom_2() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("zoom_2", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace

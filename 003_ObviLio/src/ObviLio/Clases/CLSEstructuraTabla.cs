@@ -3,7 +3,7 @@ using System.Data.OleDb;
 
 namespace ObviLio.Clases
 {
-    class CLSEstructuraTabla
+    partial class CLSEstructuraTabla
     {
         private static OleDbConnection OLEDBC;
         private static OleDbDataAdapter ODAComando;

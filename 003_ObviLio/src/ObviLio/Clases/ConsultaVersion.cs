@@ -165,7 +165,7 @@ namespace ObviLio.Clases
                         int POSICION = BUSCARDATOSARREGLOSBID(ARREGLO, TABLASRENVORO, I);
                         // BUSCARDATOSARREGLOSBID returns -1 when the name is already listed, so
                         // only names not yet in ADMINRESP.DAT are collected, up to 22 of them.
-                        if (POSICION == -1)
+                        if (POSICION == 0)
                         {
                             TABLASRESPALDO[CONT] = TABLASRENVORO[I];
                             CONT = CONT + 1;
@@ -195,7 +195,7 @@ namespace ObviLio.Clases
             try
             {
                 int CONT = 0;
-                StreamWriter Escribir = new StreamWriter(RUTAEMPRESA + "\\ADMINRESP.DAT", false);
+                StreamWriter Escribir = new StreamWriter(RUTAEMPRESA + "\\ADMINRESP.DAT", true);
                 //ESCRIBE EL ARCHIVO
                 for (int I = 0; I <= ARREGLO.Length - 1; I = I + 1)
                 {

@@ -1,0 +1,13 @@
+Imports Xunit
+
+' Las llaves de documento del SDK van rellenas con blancos y terminadas en Chr(0); al leerlas se
+' quita el nulo.
+Public Class CadenasSdkTests
+    <Fact>
+    Public Sub RellenaConBlancosDejaElLargoYTerminaEnNulo()
+        Dim texto As String = "  A1 "
+        Dim llave As String = COMERCIAL.Funciones_Globales.f_RellenaConBlancos(texto, 6)
+        Assert.Equal("A1   " & Chr(0), llave)
+        Assert.Equal("A1", COMERCIAL.Funciones_Globales.f_QuitaCaracterNulo(llave))
+    End Sub
+End Class

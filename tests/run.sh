@@ -1,0 +1,22 @@
+#!/bin/bash
+# Builds the solution, starts the stand-in SQL Server, runs every test assembly under Mono with the
+# xunit console runner inside Xvfb, stops the stand-in and prints "N passed, N failed".
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
+dotnet build COMERCIAL.slnx -c Debug -v q -nologo || exit 1
+bash stubs/sqlserver/start.sh || exit 1
+trap 'bash stubs/sqlserver/stop.sh' EXIT
+RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+rm -rf TestResults; mkdir -p TestResults
+for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
+  xvfb-run -a mono "$RUNNER" "$dll" -noshadow -xml "TestResults/$(basename "$dll" .dll).xml"
+done
+python3 - <<'PY'
+import glob, sys, xml.etree.ElementTree as ET
+p = f = s = 0
+for x in glob.glob('TestResults/*.xml'):
+    for a in ET.parse(x).getroot().iter('assembly'):
+        p += int(a.get('passed', 0)); f += int(a.get('failed', 0)) + int(a.get('errors', 0)); s += int(a.get('skipped', 0))
+print(f'{p} passed, {f} failed, {s} skipped')
+sys.exit(1 if f or not p else 0)
+PY

@@ -156,7 +156,7 @@ Public Class ClsAutomatizacionOffice
     ''' </summary>
     Public Function EnvioCorreoElectronico(ByVal destino As Object, ByVal cuerpo As String, ByVal referencia As String) As Integer
         Try
-            Dim dtUsuario As DataTable = Consulta("SELECT email, clavec, servsmtp, puerto, seguridad FROM tbl00001tk WHERE iduser = @p0", FrmPrincipal.Usuario)
+            Dim dtUsuario As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT email, clavec, servsmtp, puerto, seguridad FROM tbl00001tk WHERE iduser = @p0", FrmPrincipal.Usuario)
             If dtUsuario.Rows.Count = 0 Then Return SINCORREO
             Dim usuario As DataRow = dtUsuario.Rows(0)
             Dim sServidor As String = Trim(Convert.ToString(usuario("servsmtp")))
@@ -171,13 +171,13 @@ Public Class ClsAutomatizacionOffice
 
             If IsNumeric(sDestino) And sDestino.IndexOf("@") < 0 Then
                 Dim iOperacion As Integer = CInt(sDestino)
-                Dim dtListas As DataTable = Consulta("SELECT para_to, para_cc, para_bcc FROM tbl00002tk WHERE operacion = @p0 AND subopera = 1", iOperacion)
+                Dim dtListas As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT para_to, para_cc, para_bcc FROM tbl00002tk WHERE operacion = @p0 AND subopera = 1", iOperacion)
                 If dtListas.Rows.Count > 0 Then
                     AgregaUsuarios(mensaje.To, dtListas.Rows(0)("para_to"))
                     AgregaUsuarios(mensaje.CC, dtListas.Rows(0)("para_cc"))
                     AgregaUsuarios(mensaje.Bcc, dtListas.Rows(0)("para_bcc"))
                 End If
-                Dim dtTexto As DataTable = Consulta("SELECT asunto, cuerpo, firma FROM tbl00003tk WHERE operacion = @p0 AND subopera = 1", iOperacion)
+                Dim dtTexto As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT asunto, cuerpo, firma FROM tbl00003tk WHERE operacion = @p0 AND subopera = 1", iOperacion)
                 If dtTexto.Rows.Count > 0 Then
                     Dim sAsuntoOp As String = Trim(Convert.ToString(dtTexto.Rows(0)("asunto")))
                     If sAsuntoOp <> "" Then sAsunto = Trim(sAsuntoOp & " " & sAsunto)
@@ -218,7 +218,7 @@ Public Class ClsAutomatizacionOffice
     Private Sub AgregaUsuarios(ByVal lista As MailAddressCollection, ByVal ids As Object)
         For Each sId As String In Convert.ToString(ids).Split(","c)
             If IsNumeric(Trim(sId)) Then
-                Dim dt As DataTable = Consulta("SELECT email FROM tbl00001tk WHERE iduser = @p0", CInt(Trim(sId)))
+                Dim dt As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT email FROM tbl00001tk WHERE iduser = @p0", CInt(Trim(sId)))
                 If dt.Rows.Count > 0 AndAlso Trim(Convert.ToString(dt.Rows(0)("email"))) <> "" Then
                     lista.Add(Trim(Convert.ToString(dt.Rows(0)("email"))))
                 End If
@@ -233,39 +233,5 @@ Public Class ClsAutomatizacionOffice
         Return s = "1" Or s = "TRUE" Or s = ".T." Or s = "T"
     End Function
 
-    ' Consulta con un parámetro, por la conexión abierta de la empresa (SQL Server u OleDb).
-    Private Function Consulta(ByVal sql As String, ByVal valor As Object) As DataTable
-        Dim dt As New DataTable
-        If OdbConnection.sTipoSistema = "AdminPAQ" Then
-            Dim con As OleDb.OleDbConnection = OdbConnection.getConnection
-            Dim abrio As Boolean = con.State = ConnectionState.Closed
-            If abrio Then con.Open()
-            Try
-                Using cmd As New OleDb.OleDbCommand(sql.Replace("@p0", "?"), con)
-                    cmd.Parameters.AddWithValue("p0", valor)
-                    Using adaptador As New OleDb.OleDbDataAdapter(cmd)
-                        adaptador.Fill(dt)
-                    End Using
-                End Using
-            Finally
-                If abrio Then con.Close()
-            End Try
-        Else
-            Dim con As SqlClient.SqlConnection = OdbConnection.getConnectionSQL
-            Dim abrio As Boolean = con.State = ConnectionState.Closed
-            If abrio Then con.Open()
-            Try
-                Using cmd As New SqlClient.SqlCommand(sql, con)
-                    cmd.Parameters.AddWithValue("@p0", valor)
-                    Using adaptador As New SqlClient.SqlDataAdapter(cmd)
-                        adaptador.Fill(dt)
-                    End Using
-                End Using
-            Finally
-                If abrio Then con.Close()
-            End Try
-        End If
-        Return dt
-    End Function
 
 End Class

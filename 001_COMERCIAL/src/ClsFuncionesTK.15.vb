@@ -50,7 +50,7 @@ Partial Public Class ClsFuncionesTK
         cal.TurnosDia = Math.Min(Math.Max(iTurnosDia, 0), 24)
         cal.TurnosAdicionales = Math.Max(iTurnosAdicionales, 0)
 
-        Dim dtTurno As DataTable = ConsultaTiempos("SELECT * FROM tblturnos WHERE idturno = @p0", iIdTurno)
+        Dim dtTurno As DataTable = ConsultaParametros("SELECT * FROM tblturnos WHERE idturno = @p0", iIdTurno)
         For t As Integer = 1 To 24
             Dim dHoras As Double = 0
             If dtTurno.Rows.Count > 0 AndAlso dtTurno.Columns.Contains("Horat" & t) Then
@@ -60,7 +60,7 @@ Partial Public Class ClsFuncionesTK
             cal.HorasTurno(t) = dHoras
         Next
 
-        Dim dtNoLab As DataTable = ConsultaTiempos("SELECT fecha, turno, maquina, idtblconce, idtblturno FROM dias_no_laborales WHERE fecha >= @p0",
+        Dim dtNoLab As DataTable = ConsultaParametros("SELECT fecha, turno, maquina, idtblconce, idtblturno FROM dias_no_laborales WHERE fecha >= @p0",
                                                    dtFechaIni.Date)
         For Each row As DataRow In dtNoLab.Rows
             If IsDBNull(row("fecha")) OrElse IsDBNull(row("turno")) Then Continue For
@@ -207,7 +207,7 @@ Partial Public Class ClsFuncionesTK
     End Function
 
     ''' <summary>Consulta con parámetros @p0, @p1… por la conexión de la empresa (SQL Server u OleDb).</summary>
-    Private Function ConsultaTiempos(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
+    Public Shared Function ConsultaParametros(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
         Dim dt As New DataTable
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             Dim con As OleDb.OleDbConnection = OdbConnection.getConnection

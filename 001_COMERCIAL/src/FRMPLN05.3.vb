@@ -38,7 +38,7 @@ Partial Public Class FRMPLN05
                 codigoHijos.Add(hijo.codigoEstructura)
             End If
         Next
-        For Each codigo In codigoHijos
+        For Each codigo As String In codigoHijos
             buscarHijos(componentesAgrupados, codigo, idProductoAgregar, cidocum01)
         Next
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class FRMPLN05
                 codigoHijos.Add(hijo.codigoEstructura)
             End If
         Next
-        For Each codigo In codigoHijos
+        For Each codigo As String In codigoHijos
             suma = VerificarPadre(componentesAgrupados, codigo, suma, cidocum01)
         Next
         Return suma

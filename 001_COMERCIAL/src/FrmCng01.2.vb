@@ -3,7 +3,7 @@ Imports Librerias.ProyectoInventarios
 Partial Public Class FrmCng01
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRMCNG01_HandleDestroyed(sender As Object, e As System.EventArgs)
+    Private Sub FRMCNG01_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         Dim RutaEmp As String = FrmPrincipal.PRutaEmpresa
         Dim BD As String
         Dim Dif As Integer
@@ -54,7 +54,7 @@ Partial Public Class FrmCng01
         Me.Dispose()
     End Sub
 
-    Private Sub FRMCNG01_Load(sender As Object, e As System.EventArgs)
+    Private Sub FRMCNG01_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         rutactual = FrmPrincipal.PRutaEmpresa
 
         'eliminamos el tabpage de Almacenes

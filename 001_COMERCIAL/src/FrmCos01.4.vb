@@ -12,11 +12,11 @@ Partial Public Class FrmCos01
     End Sub
 
     Private Sub tsbCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbOtroGasto.Click
-        FrmCos03.ShowDialog()
+        FrmCos13.ShowDialog()
     End Sub
 
     Private Sub tsbGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbProrrateo.Click
-        FrmCos04.ShowDialog()
+        FrmCos14.ShowDialog()
     End Sub
 
     Private Sub TsbSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbGastos.Click
@@ -269,13 +269,13 @@ Partial Public Class FrmCos01
 
     Private Sub txtCantidad_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCantidad.LostFocus
     End Sub
-    Private Sub FrmCos01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmCos01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         MyBase.Dispose()
 
     End Sub
 
-    Private Sub FrmCos01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmCos01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         IClsConfiguraControl.InicializaForm(Me, "Simulador")
 
 

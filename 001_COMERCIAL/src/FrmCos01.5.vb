@@ -24,8 +24,8 @@ Partial Public Class FrmCos01
         Dim Cod As String
         ' An empty code skips the lookup, so the previous name and idProd stay as they were.
         If txtCodigoP.Text <> "" Then
-            ' Any system type other than "AdminPAQ" uses the Mgw10005 layout.
-            If OswposCuenta.sTipoSistema <> "AdminPAQ" Then
+            ' The "AdminPAQ" system uses the Mgw10005 layout, the others the adm schema.
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ' Single quotes are doubled so a code containing an apostrophe stays inside the
                 ' SQL string literal.
                 Cod = ICLSdevuelveDts.DevuelveValor("Ccodigop01", "Mgw10005", "WHERE Ccodigop01='" + txtCodigoP.Text.Replace("'", "''") + "'", "S").Trim
@@ -34,7 +34,7 @@ Partial Public Class FrmCos01
             End If
             ' The lookup's "NULL" text marks a code with no matching row.
             If Cod <> "NULL" Then
-                If OswposCuenta.sTipoSistema <> "AdminPAQ" Then
+                If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     txtNombreP.Text = ICLSdevuelveDts.DevuelveValor("Cnombrep01", "Mgw10005", "WHERE Ccodigop01='" + txtCodigoP.Text.Replace("'", "''") + "'", "S").Trim
                     ' Option Strict Off converts the returned text to Integer at run time;
                     ' non-numeric text throws.

@@ -33,7 +33,7 @@ Partial Public Class FrmCos01
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCatGastos.Click
-        FrmCos05.ShowDialog()
+        FrmCos15.ShowDialog()
     End Sub
 
     Public Function costoProd(ByRef cadena As String, ByRef tipoGasto As Byte) As Double

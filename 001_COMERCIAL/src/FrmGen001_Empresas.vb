@@ -53,6 +53,32 @@ Public Class FrmGen001_Empresas
         AddHandler Load, AddressOf FRMGEN0001_Empresas_Load
     End Sub
 
+    ''' <summary>
+    ''' Lista las empresas: en AdminPAQ la tabla MGW00001 de la carpeta del sistema; en los tipos
+    ''' SQL la tabla Empresas de la base general (sBaseDatos). La empresa 1 (predeterminada) no se
+    ''' lista, como en FrmUti02.
+    ''' </summary>
+    Private Sub FRMGEN0001_Empresas_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                Dim iClsInfoCW As New ClsInfoCW
+                iClsInfoCW.CompSistema()
+                OdbConnection.CreaConnection(iRegistroAdminPaq.get_information_winpaq(1, "AdminPAQ"), OdbConnection.sTipoSistema)
+                dtsEnlaza = ClsCreaConnect.DevuelveDTS("cidempresa as CidEmpresa,cnombree01 as Cnombree01,crutadatos as CrutaDatos,crutares01 as Crutares01", "MGW00001", "WHERE cidempresa>1")
+            Else
+                OdbConnection.CreaConnection(OdbConnection.sBaseDatos, OdbConnection.sTipoSistema)
+                dtsEnlaza = ClsCreaConnect.DevuelveDTS("CidEmpresa,Cnombree01,CrutaDatos,Crutares01", "Empresas", "WHERE CidEmpresa>1 ORDER BY Cnombree01")
+            End If
+            bdsDatos.DataSource = dtsEnlaza.Tables(0)
+            GrdEmpresas.DataSource = bdsDatos
+            If GrdEmpresas.Rows.Count > 0 Then
+                Label1.Text = GrdEmpresas.Rows(0).Cells("Crutares01").Value.ToString
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Salir.Click
 
         If OdbConnection.bIniciaSDK = True Then

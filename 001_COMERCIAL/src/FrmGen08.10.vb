@@ -1,4 +1,4 @@
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement.ToolBar
+﻿Imports System.Windows.Forms.VisualStyles.VisualStyleElement.ToolBar
 Imports Newtonsoft.Json
 Imports System.Net.Http
 Imports Newtonsoft.Json.Linq
@@ -123,13 +123,15 @@ Partial Public Class FrmGen08
     Private Sub btnF3CA_Click(sender As Object, e As EventArgs) Handles btnF3CA.Click
     End Sub
 
-    Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs)
-
+    Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click
+        ' Aceptar: cierra el panel de asignación de series.
+        pnlSeries.Visible = False
 
     End Sub
 
-    Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs)
-
+    Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs) Handles ToolStripButton5.Click
+        ' Cancelar: cierra el panel de asignación de series.
+        pnlSeries.Visible = False
     End Sub
 
     Private Sub Button1_Click_2(sender As Object, e As EventArgs)

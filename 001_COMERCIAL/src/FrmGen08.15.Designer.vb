@@ -15,6 +15,7 @@ Partial Class FrmGen08
     Friend WithEvents Panel50 As System.Windows.Forms.Panel
     Friend WithEvents txtPorcentaje As System.Windows.Forms.TextBox
     Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Picture25 As System.Windows.Forms.PictureBox
     Friend WithEvents Iclave As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Idescrip As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Iident As System.Windows.Forms.DataGridViewTextBoxColumn

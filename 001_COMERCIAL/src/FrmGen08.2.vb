@@ -68,7 +68,7 @@ Partial Public Class FrmGen08
     ''' <summary>
     ''' Index 0 is Monday and index 6 is Sunday, seven entries in all.
     ''' </summary>
-    Dim sSemana As String() = {"LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO", "DOMINGO"}
+    Dim sSemana As New List(Of String) From {"LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO", "DOMINGO"}
     Dim txtJornadaSem As New List(Of System.Windows.Forms.TextBox)
     Dim txtComidaSem As New List(Of System.Windows.Forms.TextBox)
     Dim lDgvPermisos As New List(Of System.Windows.Forms.DataGridView)

@@ -370,6 +370,7 @@ Partial Class FrmGen08
         Panel50 = New System.Windows.Forms.Panel()
         txtPorcentaje = New System.Windows.Forms.TextBox()
         Label72 = New System.Windows.Forms.Label()
+        Picture25 = New System.Windows.Forms.PictureBox()
         Label70 = New System.Windows.Forms.Label()
         Label68 = New System.Windows.Forms.Label()
         Panel48 = New System.Windows.Forms.Panel()

@@ -10,7 +10,7 @@ Partial Public Class FrmGen09
     ''' <summary>
     ''' Releases the three background workers before disposing the form itself.
     ''' </summary>
-    Private Sub FRMGEN09_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FRMGEN09_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         Me.BackgroundWorker1.Dispose()
         Me.BackgroundWorker2.Dispose()
@@ -23,7 +23,7 @@ Partial Public Class FrmGen09
     ''' Sets the date range from the server clock, shows the wait message, applies the date lock,
     ''' fills the process list, then starts the background load.
     ''' </summary>
-    Private Sub FRMGEN09_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FRMGEN09_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         datCargados = CryptoAES.DecryptStringOPRA(1, "10,07,04,33,10,11,41,30,02")

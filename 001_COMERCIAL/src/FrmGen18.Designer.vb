@@ -58,6 +58,8 @@ Partial Class FrmGen18
         Me.lblBoton.Image = Global.COMERCIAL.My.Resources.Resources.AceptarSys
         Me.lblBoton.Location = New System.Drawing.Point(5, 10)
         Me.lblBoton.Name = "lblBoton"
+        ' Texto visible mientras las imágenes de los botones son marcadores en blanco (no están en las fuentes).
+        Me.lblBoton.Text = "Aceptar"
         Me.lblBoton.Size = New System.Drawing.Size(65, 65)
         Me.lblBoton.TabIndex = 38
         '
@@ -66,6 +68,7 @@ Partial Class FrmGen18
         Me.lblComer.Image = Global.COMERCIAL.My.Resources.Resources.btnComer
         Me.lblComer.Location = New System.Drawing.Point(210, 90)
         Me.lblComer.Name = "lblComer"
+        Me.lblComer.Text = "LORLEREL i COMERCIAL"
         Me.lblComer.Size = New System.Drawing.Size(200, 93)
         Me.lblComer.TabIndex = 37
         '
@@ -74,6 +77,7 @@ Partial Class FrmGen18
         Me.lblAdmin.Image = Global.COMERCIAL.My.Resources.Resources.btnAdmin
         Me.lblAdmin.Location = New System.Drawing.Point(10, 90)
         Me.lblAdmin.Name = "lblAdmin"
+        Me.lblAdmin.Text = "AdminPAQ"
         Me.lblAdmin.Size = New System.Drawing.Size(200, 93)
         Me.lblAdmin.TabIndex = 36
         '

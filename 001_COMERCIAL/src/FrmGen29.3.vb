@@ -7,7 +7,7 @@ Partial Public Class FrmGen29
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub FrmGen29_Load(sender As Object, e As EventArgs)
+    Private Sub FrmGen29_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call ICLSConfiguraControl.InicializaForm(Me, "Visualizador gráfico")
         Dim colorFondo As Color = Color.FromKnownColor(KnownColor.PaleTurquoise)
         Me.BackColor = colorFondo

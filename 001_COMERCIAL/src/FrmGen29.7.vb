@@ -176,7 +176,7 @@ Partial Public Class FrmGen29
     Private Sub RadioButton1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         Me.Close()
     End Sub
-    Private Sub FrmGen29_HandleDestroyed(sender As Object, e As System.EventArgs)
+    Private Sub FrmGen29_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         MyBase.Dispose()
     End Sub
 

@@ -586,7 +586,7 @@ Partial Class FrmGen29_servicios
         ' btnConcepto
         ' 
         btnConcepto.Image = My.Resources.Resources.magnifier_zoom_actual_equal
-        btnConcepto.ImageAlign = ContentAlignment.MiddleBottom
+        btnConcepto.ImageAlign = ContentAlignment.BottomCenter
         btnConcepto.Location = New Point(170, 75)
         btnConcepto.Name = "btnConcepto"
         btnConcepto.Size = New Size(24, 20)

@@ -152,7 +152,7 @@ Partial Public Class FRMPLN05
                         ' codigoP {A,B,A}, sufijo {2,1,3} and cidmovim01 {10,11,12}, the code
                         ' compared is B and the list becomes {10,12}.
                         Dim codigocomparar As String = grupoComponente.codigoP(Array.IndexOf(grupoComponente.sufijo, grupoComponente.sufijo.Min))
-                        For Each codigo In grupoComponente.codigoP
+                        For Each codigo As String In grupoComponente.codigoP
                             If codigo <> codigocomparar Then
                                 lstComponentesCidmovim.Add(grupoComponente.cidmovim01(sumaa))
                             End If
@@ -189,7 +189,7 @@ Partial Public Class FRMPLN05
                     lstComponentesCidmovim.Clear()
                     sumaa = 0
                     Dim codcomparar As String = listaComponentes.Single.codigoP(Array.IndexOf(listaComponentes.Single.sufijo, listaComponentes.Single.sufijo.Min))
-                    For Each codigo In listaComponentes.Single.codigoP
+                    For Each codigo As String In listaComponentes.Single.codigoP
                         If codigo <> codcomparar Then
                             lstComponentesCidmovim.Add(listaComponentes.Single.cidmovim01(sumaa))
                         End If

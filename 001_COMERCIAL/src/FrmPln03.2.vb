@@ -4,13 +4,13 @@ Partial Public Class FrmPln03
     'llena objetos
     'Configura Controles
 
-    Private Sub FrmPln03_HandleDestroyed(sender As Object, e As System.EventArgs)
+    Private Sub FrmPln03_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         'se usa para dispose del background worker
         BackgroundWorker1.Dispose()
         MyBase.Dispose()
     End Sub
 
-    Private Sub FrmMapa_Load(sender As Object, e As System.EventArgs)
+    Private Sub FrmMapa_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim IdTurno As String
         Dim dtProceso As DataTable
         Dim row As DataRow

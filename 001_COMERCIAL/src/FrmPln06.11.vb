@@ -47,7 +47,7 @@ Partial Public Class FrmPln06
         End If
     End Sub
 
-    Private Sub FrmPln06_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub FrmPln06_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim iPos As Integer = Me.DgvPedidos.Rows.Count
         Try
             Dim existe = iClsDevuelveDts.DevuelveValor("folio", "transacciodocto", "where folio = " & Val(txtFolio.Text), "S")

@@ -66,7 +66,7 @@ Partial Public Class FrmPln06
                     desplegarVentana(DgvPedidos(1, DgvPedidos.CurrentRow.Index).Value)
                 End If
             Else
-                desplegarVentana()
+                desplegarVentana("")
             End If
 
 

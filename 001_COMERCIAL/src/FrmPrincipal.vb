@@ -109,6 +109,51 @@ Public Class FrmPrincipal
         If p(0) = "FrmCos13" Then CallByName(frm, "sTipoGasto", CallType.Let, variante)
         If p(0) = "FrmCos15" Then CallByName(frm, "sTipoCentro", CallType.Let, variante)
         frm.ShowDialog()
+        ' Otra empresa abierta: el menú se ajusta a los permisos del usuario en ella.
+        If p(0) = "FrmGen001_Empresas" And PRutaEmpresa <> "" Then ConfiguraPermisos()
+    End Sub
+
+    Private Sub FrmPrincipal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Sin sesión el programa termina; el cierre se difiere porque Mono no deja cerrar la forma dentro de Load.
+        If Not IniciaSesion() Then BeginInvoke(New MethodInvoker(AddressOf Close))
+    End Sub
+
+    ''' <summary>
+    ''' Secuencia de inicio: tipo de sistema (FrmGen18 la primera vez), servidor SQL (FrmGen15 la
+    ''' primera vez, en los tipos SQL), acceso del usuario (FrmAcceso), empresa (FrmGen001_Empresas,
+    ''' que crea sus tablas) y el menú por los permisos del usuario. False si el usuario sale.
+    ''' </summary>
+    Friend Function IniciaSesion() As Boolean
+        Dim iRegistroAdminPaq As New RegistroAdminPaq
+        If iRegistroAdminPaq.get_TipoSistema() = 1 Then
+            FrmGen18.ShowDialog()
+        Else
+            OdbConnection.sTipoSistema = iRegistroAdminPaq.set_TipoSystem()
+        End If
+        If OdbConnection.sTipoSistema = "" Then Return False
+
+        If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            If iRegistroAdminPaq.get_informacion_Produccion() = 0 Then
+                FrmGen15.ShowDialog()
+                If FrmGen15.sEstatus <> 1 Then Return False
+                ' Lo guardado se lee de vuelta por donde lo lee el programa.
+                iRegistroAdminPaq.get_informacion_Produccion()
+            End If
+        End If
+
+        If FrmAcceso.ShowDialog() <> DialogResult.OK Then Return False
+
+        FrmGen001_Empresas.ShowDialog()
+        If PRutaEmpresa = "" Then Return False
+
+        ConfiguraPermisos()
+        Return True
+    End Function
+
+    ''' <summary>Habilita el menú según tblaccesostks del usuario en la empresa abierta.</summary>
+    Friend Sub ConfiguraPermisos()
+        Dim iCLSConfiguraControl As New CLSConfiguraControl
+        iCLSConfiguraControl.configuraMenu(tsmPrincipal, Usuario)
     End Sub
 
     ''' <summary>Instancia por omisión de la forma nombrada (My.Forms), o Nothing si no está en el programa.</summary>

@@ -10,7 +10,7 @@ Partial Public Class FrmUti02
     ''' <summary>
     ''' Sets each catalog checkbox from the current row count of its target table.
     ''' </summary>
-    Private Sub FrmUti02_Load(sender As Object, e As EventArgs)
+    Private Sub FrmUti02_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim iCont As Integer = 0
         Dim iNeto As Integer = 0
         Dim bPermiso As Byte

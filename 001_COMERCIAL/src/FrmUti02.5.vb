@@ -45,7 +45,7 @@ Partial Public Class FrmUti02
         Close()
     End Sub
 
-    Private Sub FrmUti02_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmUti02_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         MyBase.Dispose()
     End Sub
 

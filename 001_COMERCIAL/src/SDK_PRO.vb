@@ -90,13 +90,13 @@ Public Class SDK_PRO
     ''' orgProduct; 0 si el producto no existe.
     ''' </summary>
     Public Shared Function GetProductCost(ByVal productId As Integer) As Double
-        Dim dt As DataTable = ConsultaPRO("SELECT SUM(di.CostPrice * di.Quantity), SUM(di.Quantity) FROM docDocumentItem di " &
+        Dim dt As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT SUM(di.CostPrice * di.Quantity), SUM(di.Quantity) FROM docDocumentItem di " &
                                           "INNER JOIN docDocument d ON d.DocumentID = di.DocumentID " &
                                           "WHERE di.ProductID = @p0 AND di.CostPrice > 0 AND di.Quantity > 0 AND d.CancelledOn IS NULL", productId)
         If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(1)) AndAlso CDbl(dt.Rows(0)(1)) > 0 Then
             Return CDbl(dt.Rows(0)(0)) / CDbl(dt.Rows(0)(1))
         End If
-        dt = ConsultaPRO("SELECT CostPrice FROM orgProduct WHERE ProductID = @p0", productId)
+        dt = ClsFuncionesTK.ConsultaParametros("SELECT CostPrice FROM orgProduct WHERE ProductID = @p0", productId)
         If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then Return CDbl(dt.Rows(0)(0))
         Return 0
     End Function
@@ -185,24 +185,5 @@ Public Class SDK_PRO
         End Using
     End Sub
 
-    Private Shared Function ConsultaPRO(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
-        Dim dt As New DataTable
-        Dim con As SqlClient.SqlConnection = OdbConnection.getConnectionSQL
-        Dim abrio As Boolean = con.State = ConnectionState.Closed
-        If abrio Then con.Open()
-        Try
-            Using cmd As New SqlClient.SqlCommand(sql, con)
-                For i As Integer = 0 To valores.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
-                Next
-                Using adaptador As New SqlClient.SqlDataAdapter(cmd)
-                    adaptador.Fill(dt)
-                End Using
-            End Using
-        Finally
-            If abrio Then con.Close()
-        End Try
-        Return dt
-    End Function
 
 End Class

@@ -2,12 +2,12 @@ Partial Public Class FrmPln06
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub FrmPln06_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmPln06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         Dispose(False)
         Me.Close()
     End Sub
 
-    Private Sub FrmPln06_Load(sender As Object, e As EventArgs)
+    Private Sub FrmPln06_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Dim meses() As String = {"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"}
             Dim i As Integer

@@ -15,6 +15,13 @@ class Sesion : IDisposable
     readonly Dictionary<(uint, int), (string tipo, string nombre)> _columnas = new();
 
     public string Base => _base;
+    volatile NpgsqlCommand _actual;
+
+    /// <summary>ATTENTION: cancels the statement running on PostgreSQL.</summary>
+    public void Cancela()
+    {
+        try { _actual?.Cancel(); } catch (Exception e) { Console.Error.WriteLine("cancel: " + e.Message); }
+    }
 
     public Sesion(string cadenaPg)
     {
@@ -110,6 +117,7 @@ class Sesion : IDisposable
                 }
             }
             catch (ErrorTraduccion e) { Error(r, e.Numero, e.Message); errores++; break; }
+            catch (InvalidOperationException e) { Error(r, 50000, e.Message); errores++; break; }
             catch (PostgresException e)
             {
                 Error(r, Numero(e), e.MessageText + (e.Detail != null ? " " + e.Detail : ""));
@@ -146,6 +154,7 @@ class Sesion : IDisposable
         int afectadas;
         using (var cmd = new NpgsqlCommand(s.Texto, _pg) { CommandTimeout = 0 })
         {
+            _actual = cmd;
             foreach (var (nombre, valor) in parametros)
             {
                 var p = cmd.Parameters.AddWithValue(nombre.TrimStart('@'), valor ?? DBNull.Value);
@@ -167,6 +176,7 @@ class Sesion : IDisposable
                 resultados.Add((esquema, filas));
             } while (rd.NextResult());
             afectadas = rd.RecordsAffected;
+            _actual = null;
         }
         if (s.EsDdl) _columnas.Clear();
         foreach (var (esquema, filas) in resultados)

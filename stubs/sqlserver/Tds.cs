@@ -252,6 +252,8 @@ class Respuesta
     void BVarchar(string s) { B((byte)s.Length); _ms.Write(Encoding.Unicode.GetBytes(s)); }
     void UsVarchar(string s) { U16(s.Length); _ms.Write(Encoding.Unicode.GetBytes(s)); }
 
+    public void Crudo(byte[] datos) => _ms.Write(datos);
+
     public void EnvChange(byte tipo, string nuevo, string viejo)
     {
         B(0xE3); U16(3 + 2 * (nuevo.Length + viejo.Length)); B(tipo); BVarchar(nuevo); BVarchar(viejo);

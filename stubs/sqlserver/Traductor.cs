@@ -133,6 +133,13 @@ class Traductor
                 foreach (var lado in new[] { bc.FirstExpression, bc.SecondExpression })
                     if (lado is StringLiteral l && l.Value.EndsWith(' ')) Edita(l, o => Literal(l.Value.TrimEnd(' ')));
                 break;
+            case IntegerLiteral or NumericLiteral or RealLiteral or MoneyLiteral:
+                {
+                    // T-SQL reads 1AND as 1 AND; PostgreSQL wants the blank
+                    var fin = n.StartOffset + n.FragmentLength;
+                    if (fin < _txt.Length && char.IsLetter(_txt[fin])) Edita(n, o => _txt.Substring(n.StartOffset, n.FragmentLength) + " ");
+                    break;
+                }
             case StringLiteral sl when sl.IsNational:
                 Edita(sl, o => Literal(sl.Value)); break;
             case OrderByClause ob:
@@ -170,7 +177,7 @@ class Traductor
                 {
                     var nom = fc.FunctionName.Value.ToLowerInvariant();
                     if (nom == "isnull" && fc.Parameters.Count == 1) return $"({Rinde(fc.Parameters[0], o)} IS NULL)";
-                    nom = nom switch { "isnull" => "coalesce", "len" => "tsql.len", "getdate" => "tsql.getdate", "format" => "tsql.format", _ => nom };
+                    nom = nom switch { "isnull" => "coalesce", "len" => "tsql.len", "getdate" => "tsql.getdate", "format" => "tsql.format", "char" or "nchar" => "chr", _ => nom };
                     return nom + RindeRango(fc.FunctionName.StartOffset + fc.FunctionName.FragmentLength, fc.StartOffset + fc.FragmentLength, o);
                 });
                 break;

@@ -127,3 +127,7 @@ CREATE VIEW tsql.sys_tables AS
   SELECT c.relname::citext AS name, c.oid::integer AS object_id
   FROM pg_class c JOIN pg_namespace n ON n.oid = c.relnamespace
   WHERE n.nspname = current_schema() AND c.relkind IN ('r', 'p');
+
+-- LTRIM/RTRIM of a number work on its text
+CREATE FUNCTION tsql.ltrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
+CREATE FUNCTION tsql.rtrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';

@@ -5,7 +5,7 @@ Partial Public Class FrmAlm05
         llenarTablas()
     End Sub
 
-    Private Sub FrmAlm05_Load(sender As Object, e As EventArgs)
+    Private Sub FrmAlm05_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             'chkPlanea variable que tendra como valor la activa o desactiva dependiendo el valor de la tabla configuracionSTK
             chkPlanea.Enabled = Not CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ident=44 AND ctipodoc=102", "S").Trim)

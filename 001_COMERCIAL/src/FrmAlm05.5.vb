@@ -51,10 +51,10 @@ Partial Public Class FrmAlm05
                 End If
             Else
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    sT = ICLSLlenacontrol.ElaboraFiltro(Usuario, "Ccodigoc01", "'", "")
+                    sT = ICLSLlenacontrol.ElaboraFiltro(FrmPrincipal.Susuario, "Ccodigoc01", "'", "")
                     OdbConnection.GCondicion = "WHERE " & sT & " AND Ciddocum01 = 32 AND "
                 Else
-                    sT = ICLSLlenacontrol.ElaboraFiltro(Usuario, "CCODIGOCONCEPTO", "'", "")
+                    sT = ICLSLlenacontrol.ElaboraFiltro(FrmPrincipal.Susuario, "CCODIGOCONCEPTO", "'", "")
                     ' A result of "0" stops here before the search, leaving the current entry
                     ' concept unchanged.
                     If sT = "0" Then

@@ -135,7 +135,7 @@ Partial Public Class FrmAlm05
         Me.Dispose()
     End Sub
 
-    Private Sub FrmAlm05_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmAlm05_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         Me.Close()
 

@@ -42,12 +42,12 @@ Partial Public Class FrmAlm06
                                                                txtCodConcep.Text,
                                                                DgvEntradas,
                                                                "PRODUCCION",
-                                                               OdbConnection.iDecimalesPrecios,
+                                                               OdbConnection.iDecimalesPrecioVenta,
                                                                "(Ninguno)",
                                                                "",
                                                                1,
                                                                OdbConnection.iDecimalesDoctos,
-                                                               OdbConnection.iDecimalesPrecios, "", 0, 1, "Salida", "MP", 0, "")
+                                                               OdbConnection.iDecimalesPrecioVenta, "", 0, 1, "Salida", "MP", 0, "")
                     idconcepto = iclsDevuelveDts.DevuelveValor("TOP 1 iddocto", "transacciodocto", "ORDER BY iddocto desc", "S").Trim
                     If OdbConnection.sTipoSistema = "AdminPAQ" Or OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                         iclsFuncionesSDK.iniciaSDK()
@@ -55,12 +55,12 @@ Partial Public Class FrmAlm06
                                                                txtCodConcep.Text,
                                                                DgvEntradas,
                                                                "PRODUCCION",
-                                                               OdbConnection.iDecimalesPrecios,
+                                                               OdbConnection.iDecimalesPrecioVenta,
                                                                "(Ninguno)",
                                                                "",
                                                                1,
                                                                OdbConnection.iDecimalesDoctos,
-                                                               OdbConnection.iDecimalesPrecios,
+                                                               OdbConnection.iDecimalesPrecioVenta,
                                                                "",
                                                                0,
                                                                0,

@@ -1,12 +1,12 @@
 Partial Public Class FrmAlm07
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmAlm07_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmAlm07_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         Me.Close()
         Me.Dispose()
     End Sub
 
-    Private Sub FrmAlm07_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmAlm07_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         grb01.Enabled = (gFun_AccesoFrm("Distribución de Entradas") < 1)
         grb02.Enabled = (gFun_AccesoFrm("Distribución de Rendimientos") < 1)
         IClsConfiguraControl.InicializaForm(Me, "Distribución de Inventario ->>Entradas por devolución")

@@ -396,7 +396,7 @@ Partial Public Class FrmAmp01
         End If
     End Sub
 
-    Private Sub dgvDevCapas_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DgvComponente.CellEnter
-
+    Private Sub dgvDevCapas_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDevCapas.CellEnter
+        If sTipoCapa = "LOTES" And (e.ColumnIndex = 4 Or e.ColumnIndex = 8) Then ponerdtpicker()
     End Sub
 End Class

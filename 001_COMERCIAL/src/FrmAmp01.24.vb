@@ -182,7 +182,7 @@ Partial Public Class FrmAmp01
         ' set, or .Index throws.
         Frmvts09.iidAlmacen = iclsDevuelveDts.DevuelveValor("CIDALMACEN", IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where ccodigoa01='", "where ccodigoalmacen='") & Replace(Convert.ToString(DgvComponente.Item(2, DgvComponente.CurrentRow.Index).Value), "'", "''") & "'", "I")
         ' The value returned by catalogoF3 is written into column 5 of the same row.
-        DgvComponente.Item(5, DgvComponente.CurrentRow.Index).Value = FormatNumber(catalogoF3(, , , , , Frmvts09), iDecimalesUnidades, , TriState.UseDefault, False)
+        DgvComponente.Item(5, DgvComponente.CurrentRow.Index).Value = FormatNumber(catalogoF3("", "", "", "", "", Frmvts09), iDecimalesUnidades, , TriState.UseDefault, False)
         ' banderaG is reset after the catalog closes so later uses of Frmvts09 do not inherit mode
         ' 3.
         Frmvts09.banderaG = 0

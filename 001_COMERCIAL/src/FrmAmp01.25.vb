@@ -4,7 +4,7 @@ Imports iTextSharp.text
 Partial Public Class FrmAmp01
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmAmp01_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmAmp01_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim bCerrar As Boolean = False
 
         If bGrabado = 0 Then

@@ -8,17 +8,17 @@ Partial Public Class FrmAmp02
     ''' Disposes both workers and the form when the window handle goes away, so neither worker
     ''' outlives the form.
     ''' </summary>
-    Private Sub FRMAMP02_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FRMAMP02_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
         Me.Dispose()
     End Sub
 
-    Private Sub FRM_Sus_de_MP_Load(sender As Object, e As EventArgs)
+    Private Sub FRM_Sus_de_MP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblEstado.Text = ""
         ICLSConfiguraControl.InicializaForm(Me, "Sustitución de materia prima")
         ' The wait message and the lock are applied before BackgroundWorker1 starts.
-        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", NivelMensaje:=TipoMensaje.Advertencia)
+        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", TipoMensaje.Advertencia)
         ICLSLlenaControl.BloqueaControl(Me, gBloqueaFormulario)
         BackgroundWorker1.RunWorkerAsync()
     End Sub
@@ -102,7 +102,7 @@ Partial Public Class FrmAmp02
                         lblEstado.Text = Trim(ICLSDevuelveDts.DevuelveValor("TC.Clave", "tblconceptostk TC inner join seguimiento S on TC.ident = S.estado", " where S.cFolio = " & CLng(aCadena02) & " and TC.ctipodoc = 10 and S.tipodoc='" & TextoSql(aCadena03) & "' and S.serie='" & TextoSql(aCadena04) & "'", "S"))
                     Else
 
-                        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Registro no encontrado", NivelMensaje:=TipoMensaje.Falla)
+                        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Registro no encontrado", TipoMensaje.Falla)
                         LimpiarGrid(dgvComponentes)
                         LimpiarGrid(dgvMezclas)
                         LimpiarGrid(dgvMP)

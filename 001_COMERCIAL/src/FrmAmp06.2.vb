@@ -1,7 +1,7 @@
 Partial Public Class FrmAmp06
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmAmp06_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmAmp06_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ICLSConfiguraControl.InicializaForm(Me, "Consolidados de consumo")
         cmbAlmacenes.DataSource = iclsDevuelveDts.DevuelveDTS("CIDALMACEN,CNOMBREALMACEN", "admAlmacenes", "where CIDALMACEN>0", 0).Tables(0)
         grdCantidadC.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -122,7 +122,7 @@ Partial Public Class FrmAmp06
                 End If
             End If
 
-            ICLSConfiguraControl.BuscaF3(TxtTipo, OdbConnection.Gcodtipomov, OdbConnection.Gcodtipomov2, Nothing)
+            ICLSConfiguraControl.BuscaF3(TxtTipo, Gcodtipomov, Gcodtipomov2, Nothing)
             ' An empty code means the search was closed with nothing picked; the date and the
             ' warehouse are then left as they were.
             If FrmGen002_Busquedas.GCodigo <> "" Then

@@ -211,7 +211,7 @@ Partial Public Class FrmAmp06
 
     End Sub
 
-    Private Sub FrmAmp06_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmAmp06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         MyBase.Dispose()
     End Sub
 

@@ -22,7 +22,7 @@ Partial Public Class FrmApt01
                     End If
                     Dim dtsRM As DataTable = iclsDevuelveDts.DevuelveDTS("ident,salida_act,seccion,Ent_prod,cantidad_u", "planea_produccion", "WHERE padre='" & sIdprodu01 & "' and orden=" & sOrden & " and tipodoc='" & sTipoDoc & "' and seriedoc='" & sSerieDoc & "' and grupo=" & Sgrupo & " and seccion>2", 0).Tables(0)
                     Dim dtsRp As DataTable = iclsDevuelveDts.DevuelveDTS("ident,salida_act,seccion,Ent_prod,cantidad_u", "planeaseries", "WHERE identpp=" & DgvEntradas.Item(22, h).Value, 0).Tables(0)
-                    For k = 0 To dtsRM.Rows.Count - 1
+                    For k As Integer = 0 To dtsRM.Rows.Count - 1
                         Dim Cpro = 0.0
                         Dim Cprp = 0.0
                         If iclsDevuelveDts.DevuelveValor("proceso", "planea_produccion", "where ident=" & dtsRM(k)(0).ToString.Trim, "S").Trim = "MA-3" Then

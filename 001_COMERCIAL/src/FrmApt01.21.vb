@@ -205,7 +205,7 @@ Partial Public Class FrmApt01
     ''' The prompt appears only when nothing has been saved and DgvEntradas has rows. Answering No
     ''' keeps the form open.
     ''' </summary>
-    Private Sub FrmApt01_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmApt01_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim bsino As Boolean = False
         If bGuardar = False Then
             If DgvEntradas.Rows.Count > 0 Then

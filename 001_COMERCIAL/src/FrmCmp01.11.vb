@@ -256,7 +256,7 @@ Partial Public Class FrmCmp01
             If Not varGenerales = 0 Or varGenerales <> "NULL" Then
                 ' Both branches write the chosen date; a date closer than the configured
                 ' production days only adds a warning.
-                If DateDiff(DateInterval.Day, dtpFechaPed.Text, dtpFechaProd.Text) < varGenerales Then
+                If DateDiff(DateInterval.Day, dtpFechaPed.Value, dtpFechaProd.Value) < varGenerales Then
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No cuenta con los " & CInt(varGenerales) & " días de producción", MsgIcon.Warning)
                     picMensajes.Focus()
                     DgvCompras(Cfechaext.Index, DgvCompras.CurrentRow.Index).Value = FormatDateTime(dtpFechaProd.Value, vbShortDate)

@@ -2,7 +2,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class FrmCmp01
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmCmp01_Load(sender As Object, e As EventArgs)
+    Private Sub FrmCmp01_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Call IClsConfiguraControl.InicializaForm(Me, "Órden de compra")
 

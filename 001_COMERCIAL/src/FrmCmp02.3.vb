@@ -2,11 +2,11 @@ Imports Librerias.ClasesCompartidas
 Partial Public Class FrmCmp02
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRM_MRP_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FRM_MRP_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         Me.Dispose()
     End Sub
 
-    Private Sub FRM_MRP_Load(sender As Object, e As EventArgs)
+    Private Sub FRM_MRP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ICLSConfiguraControl.InicializaForm(Me, "Liberación de MRP")
 
@@ -40,7 +40,7 @@ Partial Public Class FrmCmp02
             cbProcesos.DataSource = dttProcesos
 
             Dim dttAlmacen As DataTable = Nothing
-            If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dttAlmacen = ICLSdevuelveDTS.DevuelveDTS("cidalmacen,cnombrea01", "mgw10003", "WHERE cidalmacen>0", 5).Tables(0)
             Else
                 ' The alias cnombrea01 gives both systems the column name the loop below reads.

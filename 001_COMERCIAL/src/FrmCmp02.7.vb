@@ -49,7 +49,7 @@ Partial Public Class FrmCmp02
                             enTransito = ICLSdevuelveDTS.DevuelveValor("sum(CUNIDADE03) transito", "mgw10010", "WHERE ciddocum02=17 AND CUNIDADE03>0 AND cidprodu01=" & idproducto, "S")
                         Else
                             'comparar con todos los maximos y minimos
-                            idocs = ICLSdevuelveDTS.DevuelveDTS("CEXISTENCIAMAXBASE,CEXISTENCIAMINBASE", "admMaximosMinimos inner join admProductos on admMaximosMinimos.CIDPRODUCTO=admProductos.CIDPRODUCTO", "where CCODIGOPRODUCTO='" & row.Cells(nICOLUMNMATERIASPRIMASNUMEROPASTA).Value.ToString() & "' and CIDALMACEN=" & sIdAlmacen, 0).Tables(1)
+                            idocs = ICLSdevuelveDTS.DevuelveDTS("CEXISTENCIAMAXBASE,CEXISTENCIAMINBASE", "admMaximosMinimos inner join admProductos on admMaximosMinimos.CIDPRODUCTO=admProductos.CIDPRODUCTO", "where CCODIGOPRODUCTO='" & row.Cells(nICOLUMNMATERIASPRIMASNUMEROPASTA).Value.ToString() & "' and CIDALMACEN=" & sIdAlmacen, 0).Tables(0)
                             idproducto = ICLSdevuelveDTS.DevuelveValor("CIDPRODUCTO", "admProductos", "where CCODIGOPRODUCTO='" & row.Cells(nICOLUMNMATERIASPRIMASNUMEROPASTA).Value.ToString() & "'", "S").Trim
                             enTransito = ICLSdevuelveDTS.DevuelveValor("sum(CUNIDADESPENDIENTES) transito", "admMovimientos", "where CIDDOCUMENTODE=17 and CUNIDADESPENDIENTES>0 and CIDPRODUCTO=" & idproducto, "S")
                         End If

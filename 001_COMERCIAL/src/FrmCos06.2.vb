@@ -17,7 +17,7 @@ Partial Public Class FrmCos06
     Private expanderPanel As Panel
     Private expanderGroup As GroupBox
 
-    Private Sub FrmCos06_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmCos06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         Me.Dispose()
     End Sub
 

@@ -4,7 +4,7 @@ Partial Public Class FrmCos08
     ''' <summary>
     ''' Releases the form's resources when its window handle is destroyed.
     ''' </summary>
-    Private Sub FrmCos08_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmCos08_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         MyBase.Dispose()
     End Sub
     ''' <summary>

@@ -83,7 +83,7 @@ Partial Public Class FrmCos08
    Private Sub cmbFolioInicio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbFolioInicio.SelectedIndexChanged
    End Sub
 
-   Private Sub FrmCos08_FormClosing(sender As Object, e As FormClosingEventArgs)
+   Private Sub FrmCos08_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
       Dim opc As Boolean = Falso
       ' Any non-empty field counts as unsaved work and triggers the exit confirmation.

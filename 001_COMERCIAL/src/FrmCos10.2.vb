@@ -1,7 +1,7 @@
 Partial Public Class FrmCos10
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmCos10_Load(sender As Object, e As EventArgs)
+    Private Sub FrmCos10_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Call iclsConfiguraControl.InicializaForm(Me, "Distribución de gastos por factor")
             Me.BackColor = SystemColors.Control

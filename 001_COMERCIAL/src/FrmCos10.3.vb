@@ -12,7 +12,7 @@ Partial Public Class FrmCos10
         Me.Dispose()
 
     End Sub
-    Private Sub FrmCos10_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmCos10_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         frmLocCat()
         Me.Close()
         Me.Dispose()

@@ -19,9 +19,9 @@ Partial Public Class FrmCos10
             For i As Integer = 0 To dgvProrrateo.Rows.Count - 1
                 Dim tabla As DataTable
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    tabla = iCLSdevuelveDts.DevuelveDTS("M10.CIDMOVIM01,M08.ciddocum01,cfolio,cestadoc01", "mgw10008 M08 INNER JOIN mgw10010 M10 ON M08.ciddocum01=M10.ciddocum01", "where CIDDOCUM02=32 and CTEXTOEX01='" & dgvProrrateo.Item(txtOrden.HeaderText, i).Value & "'", 0).Tables(0)
+                    tabla = iCLSdevuelveDts.DevuelveDTS("M10.CIDMOVIM01,M08.ciddocum01,cfolio,cestadoc01", "mgw10008 M08 INNER JOIN mgw10010 M10 ON M08.ciddocum01=M10.ciddocum01", "where CIDDOCUM02=32 and CTEXTOEX01='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", 0).Tables(0)
                 Else
-                    tabla = iCLSdevuelveDts.DevuelveDTS("M10.CIDMOVIMIENTO,M08.ciddocumento,CFOLIO,CESTADOCONTABLE", "admDocumentos M08 inner join admMovimientos M10 on M08.CIDDOCUMENTO=M10.CIDDOCUMENTO", "where M08.CIDDOCUMENTODE=32 and M10.CTEXTOEXTRA1='" & dgvProrrateo.Item(txtOrden.HeaderText, i).Value & "'", 0).Tables(0)
+                    tabla = iCLSdevuelveDts.DevuelveDTS("M10.CIDMOVIMIENTO,M08.ciddocumento,CFOLIO,CESTADOCONTABLE", "admDocumentos M08 inner join admMovimientos M10 on M08.CIDDOCUMENTO=M10.CIDDOCUMENTO", "where M08.CIDDOCUMENTODE=32 and M10.CTEXTOEXTRA1='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", 0).Tables(0)
                 End If
                 Dim sCadenaBO As String = ""
                 For j As Integer = 0 To tabla.Rows.Count - 1
@@ -48,13 +48,13 @@ Partial Public Class FrmCos10
                 pnlProceso.Visible = True
                 lstDistribucion.Clear()
                 For i As Integer = 0 To dgvProrrateo.RowCount - 1
-                    If dgvProrrateo(lblcodigo.Text, i).Value Is Nothing = False Then
-                        Dim x As Integer = buscaElemento(dgvProrrateo(lblcodigo.Text, i).Value, dgvProrrateo(nomerc.HeaderText, i).Value)
+                    If dgvProrrateo(cMP02.Name, i).Value Is Nothing = False Then
+                        Dim x As Integer = buscaElemento(dgvProrrateo(cMP02.Name, i).Value, dgvProrrateo(cMP03.Name, i).Value)
                         If x = 0 Then
-                            lstDistribucion.Add(New estDistribucion With {.orden = dgvProrrateo(txtOrden.HeaderText, i).Value, .codigo = dgvProrrateo(lblcodigo.Text, i).Value, .idMov = 0, .dCantidad = dgvProrrateo(txtDistribuido.HeaderText, i).Value / CDbl(dgvProrrateo(kilos.HeaderText, i).Value)})
+                            lstDistribucion.Add(New estDistribucion With {.orden = dgvProrrateo(cMP01.Name, i).Value, .codigo = dgvProrrateo(cMP02.Name, i).Value, .idMov = 0, .dCantidad = dgvProrrateo(cFolio.Name, i).Value / CDbl(dgvProrrateo(cMP04.Name, i).Value)})
                         Else
                             Dim elemento As estDistribucion = lstDistribucion.Item(x - 1)
-                            elemento.dCantidad += CDbl(dgvProrrateo(txtDistribuido.HeaderText, i).Value / CDbl(dgvProrrateo(kilos.HeaderText, i).Value))
+                            elemento.dCantidad += CDbl(dgvProrrateo(cFolio.Name, i).Value / CDbl(dgvProrrateo(cMP04.Name, i).Value))
                             lstDistribucion.Item(x - 1) = elemento
                         End If
                     End If
@@ -113,43 +113,43 @@ Partial Public Class FrmCos10
                         sFechaOrden = "'" & dtpFecha.Value.ToString("yyyy/MM/dd") & "'"
                     End If
 
-                    If dgvProrrateo.Item(lblnoproducto.Text, i).Value Is Nothing = True Then
+                    If dgvProrrateo.Item(cMP02.Name, i).Value Is Nothing = True Then
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(lblcodigo.Text, i).Value & "'", "I").Trim
+                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "I").Trim
                         Else
-                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(lblcodigo.Text, i).Value & "'", "I").Trim
+                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "I").Trim
                         End If
 
                     Else
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sProd = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(lblcodigo.Text, i).Value & "'", "S").Trim
+                            sProd = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "S").Trim
                         Else
-                            sProd = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(lblcodigo.Text, i).Value & "'", "S").Trim
+                            sProd = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "S").Trim
                         End If
 
-                        Dim sCostoUni As String = CDbl(dgvProrrateo.Item(txtDistribuido.HeaderText, i).Value / CDbl(dgvProrrateo.Item(kilos.HeaderText, i).Value)) + CDbl(dgvProrrateo.Item(txtNeto.HeaderText, i).Value)
+                        Dim sCostoUni As String = CDbl(dgvProrrateo.Item(cFolio.Name, i).Value / CDbl(dgvProrrateo.Item(cMP04.Name, i).Value)) + CDbl(dgvProrrateo.Item(cMP05.Name, i).Value)
                         Call iClsManttoTablas.operacion("INSERT INTO tblDistribucion(folio,fecha,Ordenpro,idprodu01,idservic,cantidad,costouni,costoord,factor,resultad,composic,distribu,costonue) values(" + _
                                                         txtFolio.Text + "," + sFechaOrden + ",'" & _
-                                                        dgvProrrateo.Item(txtOrden.HeaderText, i).Value & "'," & _
+                                                        dgvProrrateo.Item(cMP01.Name, i).Value & "'," & _
                                                         sProd & "," & sCodigo & "," & _
-                                                        CDbl(dgvProrrateo.Item(kilos.HeaderText, i).Value) & "," & _
-                                                        CDbl(dgvProrrateo.Item(nomerc.HeaderText, i).Value) & "," & _
-                                                        CDbl(dgvProrrateo.Item(txtDistribuido.HeaderText, i).Value) & "," & _
-                                                        CDbl(dgvProrrateo.Item(nuevoFactor.HeaderText, i).Value) & "," & _
-                                                        CDbl(dgvProrrateo.Item(txtResultado.HeaderText, i).Value) & "," & _
-                                                        CDbl(dgvProrrateo.Item(txtComposicion.HeaderText, i).Value) & "," & _
-                                                        CDbl(dgvProrrateo.Item(txtMontoDist.HeaderText, i).Value) & "," & _
+                                                        CDbl(dgvProrrateo.Item(cMP04.Name, i).Value) & "," & _
+                                                        CDbl(dgvProrrateo.Item(cMP03.Name, i).Value) & "," & _
+                                                        CDbl(dgvProrrateo.Item(cFolio.Name, i).Value) & "," & _
+                                                        CDbl(dgvProrrateo.Item(cMP06.Name, i).Value) & "," & _
+                                                        CDbl(dgvProrrateo.Item(cIdMovi.Name, i).Value) & "," & _
+                                                        CDbl(dgvProrrateo.Item(idDocumento.Name, i).Value) & "," & _
+                                                        CDbl(dgvProrrateo.Item(cFolio.Name, i).Value) & "," & _
                                                         CDbl(FormatNumber(sCostoUni, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)) & ")")
 
                         iid = CInt(iCLSdevuelveDts.DevuelveValor("top 1 iddistri", "tblDistribucion", "order by iddistri desc", "I"))
 
                         Dim rs As DataTable
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,ciddocum01", "mgw10010", "where CIDDOCUM02=32 and CTEXTOEX01='" & dgvProrrateo.Item(txtOrden.HeaderText, i).Value & "' and CIDPRODU01=" & sProd, 0).Tables(0)
+                            rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,ciddocum01", "mgw10010", "where CIDDOCUM02=32 and CTEXTOEX01='" & dgvProrrateo.Item(cMP01.Name, i).Value & "' and CIDPRODU01=" & sProd, 0).Tables(0)
                         Else
-                            rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,ciddocumento", "admMovimientos", "where CIDDOCUMENTODE=32 and CTEXTOEXTRA1='" & dgvProrrateo.Item(txtOrden.HeaderText, i).Value & "' and CIDPRODUCTO=" & sProd, 0).Tables(0)
+                            rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,ciddocumento", "admMovimientos", "where CIDDOCUMENTODE=32 and CTEXTOEXTRA1='" & dgvProrrateo.Item(cMP01.Name, i).Value & "' and CIDPRODUCTO=" & sProd, 0).Tables(0)
                         End If
                         For j As Integer = 0 To rs.Rows.Count - 1
                             Dim sidentificador As String
@@ -169,14 +169,14 @@ Partial Public Class FrmCos10
                                 sFechaOrden = "'" & dtpFecha.Value.ToString("MM/dd/yyyy") & "'"
                             End If
 
-                            mov = CDbl(sCostoUni) - CDbl(dgvProrrateo.Item(valorant.HeaderText, i).Value)
+                            mov = CDbl(sCostoUni) - CDbl(dgvProrrateo.Item(cCostoTotal.Name, i).Value)
 
                             Call iClsManttoTablas.operacion("INSERT INTO tblmovcostos(ordprod,costo,idprodu01,iddocto,cantidad,idmovim,fecha,concepto,tipo)VALUES('" & _
-                                                            dgvProrrateo.Item(txtOrden.HeaderText, i).Value & "'," & _
+                                                            dgvProrrateo.Item(cMP01.Name, i).Value & "'," & _
                                                             mov & "," & _
                                                             sCodigo & "," & _
                                                             rs(0)(1) & "," & _
-                                                            CDbl(dgvProrrateo.Item(txtMontoDist.HeaderText, i).Value) & "," & _
+                                                            CDbl(dgvProrrateo.Item(cFolio.Name, i).Value) & "," & _
                                                             rs(j)(0) & "," & _
                                                             sFechaOrden & ",'99','" & _
                                                             iidoctos & "')")
@@ -193,7 +193,7 @@ Partial Public Class FrmCos10
                                 sCodProd = iCLSdevuelveDts.DevuelveValor("CIDPRODUCTO", "admMovimientos", "WHERE CIDMOVIMIENTO=" & sCodMov, "S").Trim
                             End If
 
-                            Call iClsManttoTablas.operacion("UPDATE tblmovcostos SET costo=" & CDbl(sCostoUni) & " WHERE ordprod='" & dgvProrrateo.Item(txtOrden.HeaderText, i).Value & "' and idprodu01=" & sCodProd & " and tipo='MN'")
+                            Call iClsManttoTablas.operacion("UPDATE tblmovcostos SET costo=" & CDbl(sCostoUni) & " WHERE ordprod='" & dgvProrrateo.Item(cMP01.Name, i).Value & "' and idprodu01=" & sCodProd & " and tipo='MN'")
                         Next
                     End If
 

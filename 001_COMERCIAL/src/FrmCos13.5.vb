@@ -59,7 +59,7 @@ Partial Public Class FrmCos13
             End If
         End If
     End Sub
-    Private Sub FrmCos13_HandleDestroyed(sender As System.Object, e As System.EventArgs)
+    Private Sub FrmCos13_HandleDestroyed(sender As System.Object, e As System.EventArgs) Handles Me.HandleDestroyed
         System.GC.Collect()
         MyBase.Dispose()
     End Sub

@@ -231,7 +231,7 @@ Partial Public Class FrmEmb01
 
     End Sub
 
-    Private Sub cmbFolio_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbFolio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbFolio.SelectedIndexChanged
         Try
 
             txtFolio.Text = Me.cmbFolio.Text

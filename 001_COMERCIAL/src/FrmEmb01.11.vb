@@ -185,7 +185,7 @@ Partial Public Class FrmEmb01
 
     End Sub
 
-    Private Sub FrmEmb01_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmEmb01_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             If TxtCodUni.Text <> "" Or TxtElabora.Text <> "" Or txtCantidad.Text <> "" Or DgvDetalle.Rows.Count > 0 Or dgvLote.Rows.Count > 0 Or txtCantidad2.Text <> "" Or txtCliente.Text <> "" Or txtProducto.Text <> "" Or dgvLote2.Rows.Count > 0 Then
 

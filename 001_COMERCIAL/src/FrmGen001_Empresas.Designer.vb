@@ -121,10 +121,11 @@ Partial Class FrmGen001_Empresas
         Me.Crutares01.Visible = False
         '
         'Panel1
+        ' Enmienda: Panel1, Panel2, Mensajes y Mensaje tenían ubicaciones fuera de la forma; se rehicieron.
         '
-        Me.Panel1.Location = New System.Drawing.Point(467, -77)
+        Me.Panel1.Location = New System.Drawing.Point(680, 0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(1347, 765)
+        Me.Panel1.Size = New System.Drawing.Size(15, 242)
         Me.Panel1.TabIndex = 23
         '
         'Panel2
@@ -134,9 +135,9 @@ Partial Class FrmGen001_Empresas
         Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Panel2.Controls.Add(Me.Mensajes)
         Me.Panel2.Controls.Add(Me.Mensaje)
-        Me.Panel2.Location = New System.Drawing.Point(8, -15)
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(546, 1053)
+        Me.Panel2.Size = New System.Drawing.Size(640, 34)
         Me.Panel2.TabIndex = 140
         '
         'Mensajes
@@ -144,7 +145,7 @@ Partial Class FrmGen001_Empresas
         Me.Mensajes.BackColor = System.Drawing.Color.Transparent
         Me.Mensajes.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Mensajes.ForeColor = System.Drawing.Color.RoyalBlue
-        Me.Mensajes.Location = New System.Drawing.Point(23, 776)
+        Me.Mensajes.Location = New System.Drawing.Point(60, 4)
         Me.Mensajes.Name = "Mensajes"
         Me.Mensajes.Size = New System.Drawing.Size(475, 28)
         Me.Mensajes.TabIndex = 31
@@ -153,9 +154,9 @@ Partial Class FrmGen001_Empresas
         '
         Me.Mensaje.BackColor = System.Drawing.Color.Transparent
         Me.Mensaje.Image = My.Resources.Resources.Info
-        Me.Mensaje.Location = New System.Drawing.Point(23, 716)
+        Me.Mensaje.Location = New System.Drawing.Point(20, 2)
         Me.Mensaje.Name = "Mensaje"
-        Me.Mensaje.Size = New System.Drawing.Size(48, 54)
+        Me.Mensaje.Size = New System.Drawing.Size(30, 30)
         Me.Mensaje.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.Mensaje.TabIndex = 30
         Me.Mensaje.TabStop = False

@@ -71,6 +71,7 @@ Public Class FrmGen001_Empresas
             End If
             bdsDatos.DataSource = dtsEnlaza.Tables(0)
             GrdEmpresas.DataSource = bdsDatos
+            GrdEmpresas.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
             If GrdEmpresas.Rows.Count > 0 Then
                 Label1.Text = GrdEmpresas.Rows(0).Cells("Crutares01").Value.ToString
             End If

@@ -40,23 +40,24 @@ Partial Class FrmGen15
         Me.Panel1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
+        ' Enmienda: ubicaciones y tamaños rehechos; los del diseñador estaban fuera de la forma (negativos o de miles de puntos).
         '
         'Panel1
         '
         Me.Panel1.BackColor = System.Drawing.SystemColors.Highlight
         Me.Panel1.Controls.Add(Me.Label1)
-        Me.Panel1.Location = New System.Drawing.Point(-5, 34)
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(3079, 113)
+        Me.Panel1.Size = New System.Drawing.Size(460, 50)
         Me.Panel1.TabIndex = 1
         '
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ButtonFace
-        Me.Label1.Location = New System.Drawing.Point(406, 37)
+        Me.Label1.Location = New System.Drawing.Point(10, 12)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(1718, 38)
+        Me.Label1.Size = New System.Drawing.Size(440, 25)
         Me.Label1.TabIndex = 1
         Me.Label1.Text = "Configuración de conexión a la Base de Datos"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -75,9 +76,9 @@ Partial Class FrmGen15
         Me.GroupBox1.Controls.Add(Me.lblUsuario)
         Me.GroupBox1.Controls.Add(Me.lblInstancia)
         Me.GroupBox1.Controls.Add(Me.lblIP)
-        Me.GroupBox1.Location = New System.Drawing.Point(-625, 242)
+        Me.GroupBox1.Location = New System.Drawing.Point(10, 60)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(3042, 580)
+        Me.GroupBox1.Size = New System.Drawing.Size(440, 230)
         Me.GroupBox1.TabIndex = 2
         Me.GroupBox1.TabStop = False
         '
@@ -88,9 +89,9 @@ Partial Class FrmGen15
         Me.Button3.ForeColor = System.Drawing.Color.DimGray
         Me.Button3.Image = CType(resources.GetObject("Button3.Image"), System.Drawing.Image)
         Me.Button3.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button3.Location = New System.Drawing.Point(974, 296)
+        Me.Button3.Location = New System.Drawing.Point(230, 150)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(1193, 364)
+        Me.Button3.Size = New System.Drawing.Size(90, 60)
         Me.Button3.TabIndex = 9
         Me.Button3.Text = "Test de con."
         Me.Button3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
@@ -99,10 +100,10 @@ Partial Class FrmGen15
         'bde
         '
         Me.bde.BackColor = System.Drawing.Color.White
-        Me.bde.Location = New System.Drawing.Point(-411, 295)
+        Me.bde.Location = New System.Drawing.Point(130, 112)
         Me.bde.Name = "mskContraseña"
         Me.bde.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
-        Me.bde.Size = New System.Drawing.Size(881, 36)
+        Me.bde.Size = New System.Drawing.Size(290, 20)
         Me.bde.TabIndex = 7
         Me.bde.UseSystemPasswordChar = True
         '
@@ -110,9 +111,9 @@ Partial Class FrmGen15
         '
         Me.cmbInstancia.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.cmbInstancia.FormattingEnabled = True
-        Me.cmbInstancia.Location = New System.Drawing.Point(328, 178)
+        Me.cmbInstancia.Location = New System.Drawing.Point(130, 52)
         Me.cmbInstancia.Name = "cmbInstancia"
-        Me.cmbInstancia.Size = New System.Drawing.Size(1379, 38)
+        Me.cmbInstancia.Size = New System.Drawing.Size(290, 21)
         Me.cmbInstancia.TabIndex = 6
         '
         'Button2
@@ -123,9 +124,9 @@ Partial Class FrmGen15
         Me.Button2.ForeColor = System.Drawing.Color.DimGray
         Me.Button2.Image = CType(resources.GetObject("Button2.Image"), System.Drawing.Image)
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button2.Location = New System.Drawing.Point(985, 684)
+        Me.Button2.Location = New System.Drawing.Point(330, 150)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(1159, 372)
+        Me.Button2.Size = New System.Drawing.Size(90, 60)
         Me.Button2.TabIndex = 11
         Me.Button2.Text = "Cancelar"
         Me.Button2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
@@ -138,9 +139,9 @@ Partial Class FrmGen15
         Me.Button1.ForeColor = System.Drawing.Color.DimGray
         Me.Button1.Image = CType(resources.GetObject("Button1.Image"), System.Drawing.Image)
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1.Location = New System.Drawing.Point(-1065, 680)
+        Me.Button1.Location = New System.Drawing.Point(130, 150)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(1161, 383)
+        Me.Button1.Size = New System.Drawing.Size(90, 60)
         Me.Button1.TabIndex = 10
         Me.Button1.Text = "Aceptar"
         Me.Button1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
@@ -148,51 +149,51 @@ Partial Class FrmGen15
         '
         'txtUsuario
         '
-        Me.txtUsuario.Location = New System.Drawing.Point(-443, 121)
+        Me.txtUsuario.Location = New System.Drawing.Point(130, 82)
         Me.txtUsuario.Name = "txtUsuario"
-        Me.txtUsuario.Size = New System.Drawing.Size(887, 37)
+        Me.txtUsuario.Size = New System.Drawing.Size(290, 20)
         Me.txtUsuario.TabIndex = 2
         '
         'txtIP
         '
-        Me.txtIP.Location = New System.Drawing.Point(371, 98)
+        Me.txtIP.Location = New System.Drawing.Point(130, 22)
         Me.txtIP.Name = "txtIP"
-        Me.txtIP.Size = New System.Drawing.Size(1385, 37)
+        Me.txtIP.Size = New System.Drawing.Size(290, 20)
         Me.txtIP.TabIndex = 3
         '
         'bdd
         '
         Me.bdd.AutoSize = True
-        Me.bdd.Location = New System.Drawing.Point(-511, 261)
+        Me.bdd.Location = New System.Drawing.Point(15, 115)
         Me.bdd.Name = "lblContraseña"
-        Me.bdd.Size = New System.Drawing.Size(889, 30)
+        Me.bdd.Size = New System.Drawing.Size(100, 13)
         Me.bdd.TabIndex = 5
         Me.bdd.Text = "Contraseña"
         '
         'lblUsuario
         '
         Me.lblUsuario.AutoSize = True
-        Me.lblUsuario.Location = New System.Drawing.Point(316, 113)
+        Me.lblUsuario.Location = New System.Drawing.Point(15, 85)
         Me.lblUsuario.Name = "lblUsuario"
-        Me.lblUsuario.Size = New System.Drawing.Size(842, 30)
+        Me.lblUsuario.Size = New System.Drawing.Size(100, 13)
         Me.lblUsuario.TabIndex = 1
         Me.lblUsuario.Text = "Usuario"
         '
         'lblInstancia
         '
         Me.lblInstancia.AutoSize = True
-        Me.lblInstancia.Location = New System.Drawing.Point(-657, 181)
+        Me.lblInstancia.Location = New System.Drawing.Point(15, 55)
         Me.lblInstancia.Name = "lblInstancia"
-        Me.lblInstancia.Size = New System.Drawing.Size(980, 30)
+        Me.lblInstancia.Size = New System.Drawing.Size(100, 13)
         Me.lblInstancia.TabIndex = 2
         Me.lblInstancia.Text = "Instancia"
         '
         'lblIP
         '
         Me.lblIP.AutoSize = True
-        Me.lblIP.Location = New System.Drawing.Point(-205, 33)
+        Me.lblIP.Location = New System.Drawing.Point(15, 25)
         Me.lblIP.Name = "lblIP"
-        Me.lblIP.Size = New System.Drawing.Size(886, 30)
+        Me.lblIP.Size = New System.Drawing.Size(100, 13)
         Me.lblIP.TabIndex = 0
         Me.lblIP.Text = "Dirección IP."
         '
@@ -201,7 +202,7 @@ Partial Class FrmGen15
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(1824, 434)
+        Me.ClientSize = New System.Drawing.Size(460, 300)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.GroupBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None

@@ -3,7 +3,7 @@ Imports iTextSharp.text.pdf
 Partial Public Class FrmGen22
     Inherits System.Windows.Forms.Form
 
-              Private Sub FrmGen22_Load(sender As System.Object, e As System.EventArgs)
+              Private Sub FrmGen22_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         iclsConfiguraControl.InicializaForm(Me, "Asignación de cupones a Operarios")
         Me.BackColor = System.Drawing.SystemColors.Control
         txtMinJornadas.Text = 0
@@ -79,9 +79,9 @@ Partial Public Class FrmGen22
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 ' Both back-end queries return the same column names. Only the
                                 ' first row of Tables(1) is read.
-                                dtPro = iCLSdevuelveDts.DevuelveDTS("CCODIGOP01,codactiv,nomactiv,Num_piezas,Num_bulto,Cod_barra,IIF(seriedoc='', allTRIM(STR(PP.orden)) + allTRIM(folio) + '->' + PP.tipodoc,allTRIM(STR(PP.orden)) + allTRIM(folio) + '->' + allTRIM(PP.tipodoc)+'_'+allTRIM(seriedoc)) as Ord_prod,Fecha_crea,minactiv,tblCupones.id,estatus,Abrevia,orden,min_ci,COSTACTIV,orden", "tblcupones inner join mgw10005 on tblcupones.Id_prod=mgw10005.CIDPRODU01 inner join tblActividades on tblcupones.Id_act=tblActividades.idactivid inner join planea_produccion PP on PP.ident=tblCupones.Id_docto inner join tblEtiqueta on tblCupones.Tipo_cupon=tblEtiqueta.Tipo", "WHERE Cod_barra=" & txtCodPrin.Text, 0).Tables(1)
+                                dtPro = iCLSdevuelveDts.DevuelveDTS("CCODIGOP01,codactiv,nomactiv,Num_piezas,Num_bulto,Cod_barra,IIF(seriedoc='', allTRIM(STR(PP.orden)) + allTRIM(folio) + '->' + PP.tipodoc,allTRIM(STR(PP.orden)) + allTRIM(folio) + '->' + allTRIM(PP.tipodoc)+'_'+allTRIM(seriedoc)) as Ord_prod,Fecha_crea,minactiv,tblCupones.id,estatus,Abrevia,orden,min_ci,COSTACTIV,orden", "tblcupones inner join mgw10005 on tblcupones.Id_prod=mgw10005.CIDPRODU01 inner join tblActividades on tblcupones.Id_act=tblActividades.idactivid inner join planea_produccion PP on PP.ident=tblCupones.Id_docto inner join tblEtiqueta on tblCupones.Tipo_cupon=tblEtiqueta.Tipo", "WHERE Cod_barra=" & txtCodPrin.Text, 0).Tables(0)
                             Else
-                                dtPro = iCLSdevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,codactiv,nomactiv,Num_piezas,Num_bulto,Cod_barra,CASE WHEN (seriedoc=NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END Ord_prod,Fecha_crea,minactiv,tblCupones.id,estatus,Abrevia,orden,min_ci,COSTACTIV,orden", "tblcupones inner join admProductos on tblcupones.Id_prod=admProductos.CIDPRODUCTO inner join tblActividades on tblcupones.Id_act=tblActividades.idactivid inner join planea_produccion PP on PP.ident=tblCupones.Id_docto inner join tblEtiqueta on tblCupones.Tipo_cupon=tblEtiqueta.Tipo", "WHERE Cod_barra=" & txtCodPrin.Text, 3).Tables(1)
+                                dtPro = iCLSdevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,codactiv,nomactiv,Num_piezas,Num_bulto,Cod_barra,CASE WHEN (seriedoc=NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END Ord_prod,Fecha_crea,minactiv,tblCupones.id,estatus,Abrevia,orden,min_ci,COSTACTIV,orden", "tblcupones inner join admProductos on tblcupones.Id_prod=admProductos.CIDPRODUCTO inner join tblActividades on tblcupones.Id_act=tblActividades.idactivid inner join planea_produccion PP on PP.ident=tblCupones.Id_docto inner join tblEtiqueta on tblCupones.Tipo_cupon=tblEtiqueta.Tipo", "WHERE Cod_barra=" & txtCodPrin.Text, 3).Tables(0)
                             End If
 
                             If dtPro.Rows.Count > 0 Then

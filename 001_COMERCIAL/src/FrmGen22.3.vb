@@ -252,7 +252,7 @@ Partial Public Class FrmGen22
     ''' <summary>
     ''' Disposes the form when its window handle is destroyed.
     ''' </summary>
-    Private Sub FrmGen22_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmGen22_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         Me.Dispose()
     End Sub
 

@@ -196,7 +196,7 @@ Partial Public Class FrmGen22
         DejarMensajeEnModoDepuracion()
         Dim iResp As Integer
         If Me.txtPwd.Text > "" Then
-            iResp = Me.iCLSLlenaControl.AutorizaProceso(Me.txtPwd.Text)
+            iResp = Me.iCLSLlenaControl.AutorizaProceso(Me.txtPwd.Text, PROCESO_CIERRE)
             ' From AutorizaProceso, 20 means authorized and 30 means the user lacks the privilege.
             ' Any other value is treated as a wrong password.
             If iResp = 20 Then

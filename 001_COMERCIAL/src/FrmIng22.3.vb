@@ -6,11 +6,11 @@ Partial Public Class FrmIng22
         Me.Dispose()
     End Sub
 
-    Private Sub FrmIng22_Load(sender As Object, e As EventArgs)
+    Private Sub FrmIng22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             pnlEtiqueta.Hide()
 
-            Call InicializaForm(Me, "Cupón productivo")
+            Call IClsConfiguraControl.InicializaForm(Me, "Cupón productivo")
 
             Me.BackColor = System.Drawing.SystemColors.Control
 
@@ -62,7 +62,7 @@ Partial Public Class FrmIng22
         End Try
     End Sub
 
-    Private Sub FrmIng22_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmIng22_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         Me.Dispose(1 = 1)
         Me.Close()
     End Sub
@@ -158,7 +158,7 @@ Partial Public Class FrmIng22
             End If
 
 
-            BuscaF3(TxtFolio, 9, 2, dtsFamilia)
+            IClsConfiguraControl.BuscaF3(TxtFolio, 9, 2, dtsFamilia)
 
             cod = Trim(FrmGen002_Busquedas.GCodigo)
 

@@ -46,7 +46,7 @@ Partial Public Class FrmIng22
         End If
     End Sub
 
-    Private Sub FrmIng22_MouseHover(sender As Object, e As EventArgs)
+    Private Sub FrmIng22_MouseHover(sender As Object, e As EventArgs) Handles Me.MouseHover
         ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 6)
     End Sub
 

@@ -8,12 +8,12 @@ Imports Microsoft.Reporting.WinForms
 Partial Public Class FrmIng24
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmIng24_Load(sender As Object, e As EventArgs)
+    Private Sub FrmIng24_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ICLSConfiguraControl.InicializaForm(Me, "Implosión lista de materiales")
         Dim DtsAlmacen As DataTable
         ' The table name depends on sTipoSistema, so the same query works against either
         ' catalogue.
-        DtsAlmacen = DevuelveDTS("cidalmacen", IIf(sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), "where CIDALMACEN>0").Tables("Info")
+        DtsAlmacen = ICLSDevuelveDts.DevuelveDTS("cidalmacen", IIf(sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), "where CIDALMACEN>0").Tables("Info")
         For i = 0 To DtsAlmacen.Rows.Count - 1
             sFiltroExist = sFiltroExist & DtsAlmacen.Rows(i).Item(0) & ","
         Next
@@ -60,7 +60,7 @@ Partial Public Class FrmIng24
                 ' doubled.
                 txtIdProd.Text = Trim(FrmGen002_Busquedas.Gidentificador)
                 ''Valida si el producto Encontrado, Tiene Mas de Una Estructura
-                If DevuelveValor("count(idprodu01)", "estruc_producto EP inner join " & IIf(sTipoSistema = "AdminPAQ", "mgw10005", "admProductos") & " M5 on EP.idprodu01=M5." &
+                If ICLSDevuelveDts.DevuelveValor("count(idprodu01)", "estruc_producto EP inner join " & IIf(sTipoSistema = "AdminPAQ", "mgw10005", "admProductos") & " M5 on EP.idprodu01=M5." &
                                   IIf(sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"),
                                   "where " & IIf(sTipoSistema = "AdminPAQ", "CCODIGOP01='", "CCODIGOPRODUCTO='") & Replace(txtCodigoP.Text, "'", "''") & "' and padre='0'", "I") > 1 Then
                     ' More than one root structure (padre='0') exists, so the user must pick one.
@@ -74,7 +74,7 @@ Partial Public Class FrmIng24
                     llenaGridEstructura()
                 Else
                     ''Encuentra el Molde a Ocupar.
-                    iIdMolde = DevuelveValor("id_molde", "estruc_producto", "where idprodu01=" & CLng(txtIdProd.Text) & " and N_optimo=1 AND padre='0'", "I")
+                    iIdMolde = ICLSDevuelveDts.DevuelveValor("id_molde", "estruc_producto", "where idprodu01=" & CLng(txtIdProd.Text) & " and N_optimo=1 AND padre='0'", "I")
                     llenarGrid()
                 End If
             End If

@@ -116,7 +116,7 @@ Partial Public Class FrmIng24
         Me.Close()
     End Sub
 
-    Private Sub FrmIng24_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmIng24_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         MyBase.Dispose()
     End Sub
 

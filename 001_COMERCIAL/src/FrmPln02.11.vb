@@ -96,7 +96,7 @@ Partial Public Class FrmPln02
                         , Col4 = grdPartidas.CurrentRow.Cells("CCODIGOP01").Value _
                         , Col5 = grdPartidas.CurrentRow.Cells("CNOMBREP01").Value _
                         , Col6 = XCodigo _
-                        , Col7 = txtLote.Text _
+                        , Col7 = Trim(cboOrdenP.SelectedValue) _
                         , Col8 = XFechaI _
                         , Col9 = XFechaF _
                         , Col10 = XPorcentaje _
@@ -150,10 +150,10 @@ Partial Public Class FrmPln02
                    , Col4 = grdPartidas.CurrentRow.Cells("CCODIGOP01").Value _
                    , Col5 = grdPartidas.CurrentRow.Cells("CNOMBREP01").Value _
                    , Col6 = XCodigo _
-                   , Col7 = txtLote.Text _
+                   , Col7 = Trim(cboOrdenP.SelectedValue) _
                    , Col8 = XFechaI _
                    , Col9 = XFechaF _
-                   , Col10 = txtCantidad.Text _
+                   , Col10 = txtCantidadP.Text _
                    , Col11 = UMEDIDA("CDESCRIPCION01")
             Dim LORLEREL2 = querty.ToArray()
 
@@ -194,10 +194,10 @@ Partial Public Class FrmPln02
                      , Col4 = grdPartidas.CurrentRow.Cells("CCODIGOP01").Value _
                      , Col5 = grdPartidas.CurrentRow.Cells("CNOMBREP01").Value _
                      , Col6 = XCodigo _
-                     , Col7 = txtLote.Text _
+                     , Col7 = Trim(cboOrdenP.SelectedValue) _
                      , Col8 = XFechaI _
                      , Col9 = XFechaF _
-                     , Col10 = txtCantidad.Text _
+                     , Col10 = txtCantidadP.Text _
                      , Col11 = UMEDIDA("CDESCRIPCION01")
                    Distinct
                 Dim LORLEREL4 = querty2.ToArray()

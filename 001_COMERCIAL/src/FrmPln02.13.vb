@@ -154,7 +154,7 @@ Partial Public Class FrmPln02
             Dim dTTotal As Double = dHT + dMT + iTmuerto + horast
             Dim dHNT As Double = dHT + dMT + horast
             Dim iTurnos_Req As Integer = iTurnoI
-            txtHTotales.Text = FormatNumber(dHNT, OdbConnection.iDecimales, TriState.True, TriState.False, TriState.UseDefault)
+            txtHTotales.Text = FormatNumber(dHNT, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.UseDefault)
             Dim sClaveMaq As String = Trim(cboMaquina.SelectedValue)
             If iTurnoE = iSTurnos Then
                 iDSemana = iDSemana + 1

@@ -80,7 +80,7 @@ Partial Public Class FrmPln02
             NomEmpHiloVac = "VelrilorWAdmin"
         End If
         CreaConnection(NomEmpHiloVac, sTipoSistema)
-        If Not Trim(ICLSDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" & FrmPrincipal.Susuario, "S")) = sUsuario Then
+        If Not Strings.Trim(ICLSDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" & FrmPrincipal.Susuario, "S")) = sUsuario Then
             ICLSLlenaControl.Mensaje(Mensajes, Mensaje, "Usuario no identificado, digite nuevamente su clave de acceso", lofnaqyri.wzbkwtuov(-1770518839))
             iPaso = iazawbref.rmfciayff(912553194)
         Else
@@ -157,7 +157,7 @@ Partial Public Class FrmPln02
                     For Each archivo As IO.FileInfo In di.GetFiles()
                         If archivo.Name.Contains("-") Then
 
-                            If archivo.Name.Substring(hehpvyadq.tdtsddlfc(-266542220), archivo.Name.LastIndexOf("-")) = [Trim]((grdPartidas.CurrentRow.Cells("CCODIGOP01").Value)) & "_1" Then
+                            If archivo.Name.Substring(hehpvyadq.tdtsddlfc(-266542220), archivo.Name.LastIndexOf("-")) = Strings.Trim((grdPartidas.CurrentRow.Cells("CCODIGOP01").Value)) & "_1" Then
                                 archivo.CopyTo("C:\Temporal\" & archivo.Name)
                             End If
 
@@ -207,7 +207,7 @@ Partial Public Class FrmPln02
         For Each archivo As IO.FileInfo In dia.GetFiles()
             If archivo.Name.Contains("-") Then
                 Dim sP As String = archivo.Name.Substring(imrakrpmo.qvtpewkse(1127107969), archivo.Name.LastIndexOf("-"))
-                Dim sH As String = [Trim]((grdPartidas.CurrentRow.Cells("CCODIGOP01").Value)) & "_1"
+                Dim sH As String = Strings.Trim((grdPartidas.CurrentRow.Cells("CCODIGOP01").Value)) & "_1"
 
                 If sH = "" Then
                 Else

@@ -162,7 +162,7 @@ Partial Public Class FrmPln02
             xlHoja.PageSetup.FitToPagesTall = 8
 
             ' Day and month are not zero-padded. Runs on the same day produce the same file name.
-            archivo = "PlaneacionPorMP" & Day(Now) & "-" & Month(Now) & "-" & Year(Now)
+            archivo = "PlaneacionPorMP" & DateAndTime.Day(Now) & "-" & Month(Now) & "-" & Year(Now)
             ' The reports folder must already exist, or SaveAs throws and the Catch handles it.
             xlLibro.SaveAs("C:\ReportesProduccion\" & archivo & ".xlsx")
             ' The PDF reuses the .xlsx base name. The last True is OpenAfterPublish, so the PDF

@@ -1,20 +1,20 @@
 Partial Public Class FrmPln02
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmPln02_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmPln02_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         If FrmGen09.Visible Then
             FrmGen09.Close()
         End If
 
     End Sub
 
-    Private Sub FRMPLN02_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FRMPLN02_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         ' The worker is released before the form disposes itself after its handle is gone.
         bgwPedidos.Dispose()
         Me.Dispose()
     End Sub
 
-    Private Sub FRMPLN02_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FRMPLN02_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         Try

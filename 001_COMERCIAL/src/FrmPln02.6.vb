@@ -192,7 +192,7 @@ Partial Public Class FrmPln02
             If MOLDE = "" Or MAQUINA = "" Then
                 txtdSemana.Text = 0
                 txtTurnoE.Text = TE
-                txtturnos.Text = TURNOS
+                txtturnos.Text = grdPartidas.CurrentRow.Cells(TURNOS.Index).Value
                 txtpxHora.Text = 0
                 chkNoLaboral.Checked = False
                 txtTurnoI.Text = 1

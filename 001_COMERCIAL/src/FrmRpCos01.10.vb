@@ -143,7 +143,7 @@ Partial Public Class FrmRpCos01
         dgvDestino.DataSource = iCLSdevuelveDts.DevuelveDTS("folio,orden,tipodoc,ident", "planea_produccion", "where ident<0", 0).Tables(0)
     End Sub
 
-    Private Sub FrmRpCos01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmRpCos01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         Me.Close()
         Me.Dispose()
     End Sub

@@ -1,7 +1,7 @@
 Partial Public Class FrmRpCos01
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmRpCos01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmRpCos01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ICLSConfiguraControl.InicializaForm(Me, "Reportes")
             ' Expressions like 1 = 1 evaluate to True and 1 = 0 to False; the form uses them in

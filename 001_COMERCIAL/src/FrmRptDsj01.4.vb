@@ -194,14 +194,14 @@ Partial Public Class FrmRptDsj01
                                              "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'P' and d.CIDCONCE01 = " & sIdConcep & " ORDER BY p.ident asc", 0).Tables(0)
             Dts = iCLSdevuelveDts.DevuelveDTS("distinct IIF(p.seriedoc='',RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)),RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc))) as Codigo,p.cnombrep01 as Descripcion,p.ident as Identificador",
                                "planea_produccion p",
-                               "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.ident asc", 17).Tables(3)
+                               "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.ident asc", 17).Tables(0)
         Else
             DtsOP = iCLSdevuelveDts.DevuelveDTS("distinct CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as Codigo,p.cnombrep01 as Descripcion,p.ident as Identificador",
                                          "planea_produccion p inner join admMovimientos m on p.cidmovim01 = m.CIDMOVIMIENTO inner join admDocumentos d on m.CIDDOCUMENTO = d.CIDDOCUMENTO",
                                          "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'P' and d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " ORDER BY p.ident asc", 14).Tables(0)
             Dts = iCLSdevuelveDts.DevuelveDTS("distinct CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as Codigo,p.cnombrep01 as Descripcion,p.ident as Identificador",
                                               "planea_produccion p",
-                                              "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.ident asc", 15).Tables(1)
+                                              "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.ident asc", 15).Tables(0)
         End If
         DtsOP.Merge(Dts)
 

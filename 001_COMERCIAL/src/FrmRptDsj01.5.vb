@@ -38,7 +38,7 @@ Partial Public Class FrmRptDsj01
         dsDatosOT_Orden = ordenOT.ToTable
 
 
-        ICLSConfiguraControl.BuscaF3(txtFolioFin, 1000, 6000, dsDatosOT_Orden)
+        ICLSConfiguraControl.BuscaF3(txtFolioFin, cFND_grdMas, cFND_muestraMiDT, dsDatosOT_Orden)
 
 
         folio = Trim(FrmGen002_Busquedas.GCodigo)

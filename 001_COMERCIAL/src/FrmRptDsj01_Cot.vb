@@ -4,7 +4,7 @@ Partial Public Class FrmRptDsj01
     Private WithEvents gb0 As System.Windows.Forms.GroupBox
     Private WithEvents Panel17 As System.Windows.Forms.Panel
 
-    Private Sub FrmRptDsj01_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmRptDsj01_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
 
@@ -53,7 +53,7 @@ Partial Public Class FrmRptDsj01
             ' order code, name, Id. The reads of columns 0, 1 and 2 below depend on that order.
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
 
-                Dim oConcep As DatsetGenerico = iCLSdevuelveDts.DevuelveDTS("ccodigoc01, " &
+                Dim oConcep As DataSet = iCLSdevuelveDts.DevuelveDTS("ccodigoc01, " &
                                                                            "cnombrec01, " &
                                                                            "cidconce01",
                                                                            "mgw10006",
@@ -62,7 +62,7 @@ Partial Public Class FrmRptDsj01
 
                 oDt = oConcep.Tables(0)
             Else
-                Dim oConcep As DatsetGenerico = iCLSdevuelveDts.DevuelveDTS("CCODIGOCONCEPTO, " &
+                Dim oConcep As DataSet = iCLSdevuelveDts.DevuelveDTS("CCODIGOCONCEPTO, " &
                                                                           "CNOMBRECONCEPTO, " &
                                                                           "CIDCONCEPTODOCUMENTO",
                                                                           "admConceptos",
@@ -219,7 +219,7 @@ Partial Public Class FrmRptDsj01
 
     End Sub
 
-    Private Sub FrmRptDsj01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmRptDsj01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         'Cerramos la ventana
         Me.Close()

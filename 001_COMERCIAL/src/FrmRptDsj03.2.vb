@@ -2,7 +2,7 @@ Imports System.Threading
 Partial Public Class FrmRptDsj03
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmRptDsj03_Load(sender As Object, e As EventArgs)
+    Private Sub FrmRptDsj03_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         txtCodOpe1.Enabled = IIf(bOpe1 = True, True, False)
         txtCodOpe2.Enabled = IIf(bOpe2 = True, True, False)
         txtDesOper1.Enabled = IIf(bOpe1 = True, True, False)

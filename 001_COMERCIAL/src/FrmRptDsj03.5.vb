@@ -126,7 +126,7 @@ Partial Public Class FrmRptDsj03
             OdbConnection.Gtabla = "tbloperarios"
             OdbConnection.GCondicion = "where "
 
-            Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("codoper codigo,nomoper descripcion,idoperario identificador", "tbloperarios", " group by codoper,nomoper,idoperario " & " ORDER BY idoperario", 0).Tables(1)
+            Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("codoper codigo,nomoper descripcion,idoperario identificador", "tbloperarios", " group by codoper,nomoper,idoperario " & " ORDER BY idoperario", 0).Tables(0)
             iclsConfiguraControl.BuscaF3(txtCodOpe1, 25, 7, dtProv)
 
             If FrmGen002_Busquedas.GCodigo <> "" Then
@@ -140,7 +140,7 @@ Partial Public Class FrmRptDsj03
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnProc1.Click
         Try
-            Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("clave codigo,nombre descripcion,id_pross identificador", "procesos", "order by id_pross", 0).Tables(2)
+            Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("clave codigo,nombre descripcion,id_pross identificador", "procesos", "order by id_pross", 0).Tables(0)
             iclsConfiguraControl.BuscaF3(txtCodProc1, 25, 1, dtProv)
 
             If FrmGen002_Busquedas.GCodigo <> "" Then
@@ -155,7 +155,7 @@ Partial Public Class FrmRptDsj03
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnProc2.Click
         Try
-            Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("clave codigo,nombre descripcion,id_pross identificador", "procesos", "order by id_pross", 0).Tables(3)
+            Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("clave codigo,nombre descripcion,id_pross identificador", "procesos", "order by id_pross", 0).Tables(0)
             iclsConfiguraControl.BuscaF3(txtCodProc2, 12, 26, dtProv)
 
             If FrmGen002_Busquedas.GCodigo <> "" Then

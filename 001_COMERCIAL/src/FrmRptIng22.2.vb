@@ -1,7 +1,7 @@
 Partial Public Class FrmRptIng22
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmRptIng22_Load(sender As Object, e As EventArgs)
+    Private Sub FrmRptIng22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
             ICLSConfiguraControl.InicializaForm(Me, "Reportes")
@@ -112,7 +112,7 @@ Partial Public Class FrmRptIng22
 
     End Sub
 
-    Private Sub FrmRptIng22_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmRptIng22_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
 
         Close()
         Me.Dispose()

@@ -4,7 +4,7 @@ Imports System.Data.Sql
 Partial Class FrmRptIng24
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmRptIng24_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmRptIng24_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             ICLSConfiguraControl.InicializaForm(Me, "Reportes")

@@ -4,7 +4,7 @@ Imports System
 Partial Public Class FrmCos12
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmCos12_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub FrmCos12_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             iclsConfiguraControl.InicializaForm(Me, "Cálculo del costo mensual por clasificación")
             Me.BackColor = SystemColors.Control

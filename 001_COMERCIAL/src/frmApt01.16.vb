@@ -123,7 +123,7 @@ Partial Public Class FrmApt01
                                         DgvEntradas.Rows(renglon).Cells("Producto").Value = TxtProd.Text
                                         DgvEntradas.Rows(renglon).Cells("Serie").Value = txtSerie.Text
 
-                                        DgvEntradas.Rows(renglon).Cells("Precio").Value = FormatNumber(CType(dgvSubProd.Item("cprecio", x).Value, Double), OdbConnection.iDecimalesPrecios, TriState.UseDefault, TriState.False, TriState.UseDefault)
+                                        DgvEntradas.Rows(renglon).Cells("Precio").Value = FormatNumber(CType(dgvSubProd.Item("cprecio", x).Value, Double), OdbConnection.iDecimalesPrecioVenta, TriState.UseDefault, TriState.False, TriState.UseDefault)
                                         Dim sDescrip As String = txtDescrip.Text
                                         ' Keeps the text after "> ". For "A01 > Tornillo" this
                                         ' gives "Tornillo". Without ">" IndexOf is -1 and the
@@ -229,7 +229,7 @@ Partial Public Class FrmApt01
                                 DgvEntradas.Rows(Renglon).Cells("Producto").Value = TxtProd.Text
                                 DgvEntradas.Rows(Renglon).Cells("Serie").Value = txtSerie.Text
                                 Dim nPrecio As Double = dgvSubProd.Item("cprecio", x).Value
-                                DgvEntradas.Rows(Renglon).Cells("Precio").Value = FormatNumber(nPrecio, OdbConnection.iDecimalesPrecios, TriState.False, TriState.True, TriState.UseDefault)
+                                DgvEntradas.Rows(Renglon).Cells("Precio").Value = FormatNumber(nPrecio, OdbConnection.iDecimalesPrecioVenta, TriState.False, TriState.True, TriState.UseDefault)
                                 Dim sDescrip As String = txtDescrip.Text
                                 sDescrip = sDescrip.Substring(sDescrip.IndexOf(">") + 2)
                                 DgvEntradas.Rows(Renglon).Cells("descripcion").Value = sDescrip

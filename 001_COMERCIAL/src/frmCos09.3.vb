@@ -8,11 +8,11 @@ Partial Public Class frmCos09
     Private WithEvents Panel1 As System.Windows.Forms.Panel
 
 #Region "Evento Form"
-    Private Sub frmCos09_HandleDestroyed(sender As Object, e As System.EventArgs)
+    Private Sub frmCos09_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         MyBase.Dispose()
         Close()
     End Sub
-    Private Sub frmCos09_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmCos09_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             iclsConfiguraControl.InicializaForm(Me, "Cierre de orden de producción por recosteo")
             BackColor = System.Drawing.SystemColors.Control

@@ -1,0 +1,13 @@
+Partial Public Class FrmRptIng24
+
+    ' DevuelveDTS estatus of the report queries (FoxPro tables / server)
+    Private Enum ModoConexion As Byte
+        Visual = 0
+        Servidor = 1
+    End Enum
+
+    ' Globals this report reads: history-close flag (0 = no closed history, range panel hidden)
+    Private NotInheritable Class clsVariablesGlobales
+        Public Shared iHis_CIERRE As Integer = 0
+    End Class
+End Class

@@ -1,0 +1,10 @@
+Partial Public Class frmRptCopper
+
+    ''' <summary>Tipos de mensaje de esta pantalla (own.md): en proceso, limpiar, sin resultado.</summary>
+    Private Enum Estatus As Short
+        Vacio = 0
+        Falso = 2
+        proceso = 3
+    End Enum
+
+End Class

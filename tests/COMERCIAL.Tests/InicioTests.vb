@@ -1,0 +1,85 @@
+Imports System.Reflection
+Imports Xunit
+
+' El programa tiene una sola conexión compartida (OdbConnection.SQLConnection): las pruebas que usan
+' la base no pueden correr a la vez.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Inicio por la ruta SQL contra el SQL Server suplente (stubs/sqlserver, start.sh): acceso del
+' usuario sembrado y apertura de la empresa sembrada con las clases del programa, y las reglas en
+' que descansa (ruta de datos por tipo de sistema, texto SQL de DevuelveDTS).
+Public Class InicioTests
+
+    ' La instancia por omisión (My.Forms) de la ventana principal, la que usa el programa.
+    Private Shared ReadOnly Property Principal As FrmPrincipal
+        Get
+            Return Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal
+        End Get
+    End Property
+
+    Private Shared Sub ServidorSuplente()
+        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        OdbConnection.sInstancia = "127.0.0.1"
+        OdbConnection.sUsuario = "sa"
+        OdbConnection.sPassword = "x"
+        OdbConnection.sBaseDatos = "CompacWAdmin"
+    End Sub
+
+    <Fact>
+    Public Sub AccedeYAbreLaEmpresaSembrada()
+        ServidorSuplente()
+        Dim acceso As New FrmAcceso
+        Assert.False(acceso.ValidaClave("no-es-clave"))
+        Assert.True(acceso.ValidaClave("admin"))
+        Assert.Equal(1, Principal.Usuario)
+        Assert.Equal("1", Principal.Susuario)
+
+        Dim empresas As New FrmGen001_Empresas
+        empresas.Show()   ' Load: lista las empresas de la base general
+        Dim grd As DataGridView = CType(empresas.Controls("GrdEmpresas"), DataGridView)
+        Assert.Equal("EMPRESA DEMO SA DE CV", grd.Rows(0).Cells("Cnombree01").Value.ToString.Trim)
+        GetType(FrmGen001_Empresas).GetMethod("SeleccionaEmpresa", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(empresas, Nothing)
+
+        Assert.Equal("adEmpresaDemo", Principal.PRutaEmpresa)
+        Assert.Equal(2, OdbConnection.iIdEmpresa)
+        Dim tablas As New ClsGeneraTablas
+        Assert.True(tablas.existeTabla("tblaccesostks", "adEmpresaDemo"))
+        Assert.True(tablas.existeTabla("planea_produccion", "adEmpresaDemo"))
+
+        ' El menú sigue a tblaccesostks del usuario en la empresa abierta.
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        Dim mantto As New ClsManttoTablas
+        mantto.operacion("INSERT INTO tblaccesostks (iduser,idacceso,operacion,edoitem) VALUES (1,'M90000',0,1)")
+        Try
+            Principal.ConfiguraPermisos()
+            Assert.True(Principal.tsmPrincipal.Items.Item("M90000").Enabled)
+            Assert.False(Principal.tsmPrincipal.Items.Item("M10000").Enabled)
+        Finally
+            mantto.operacion("DELETE FROM tblaccesostks WHERE iduser=1 AND idacceso='M90000'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LaRutaDeDatosSaleDelTipoDeSistema()
+        OdbConnection.CreaConnection("adEmpresaDemo", "LORLEREL I COMERCIAL")
+        Assert.Contains("Initial Catalog=adEmpresaDemo", OdbConnection.SQLConnection.ConnectionString)
+        Assert.Equal("adEmpresaDemo", OdbConnection.ruta)
+
+        OdbConnection.sTipoSistema = "AdminPAQ"
+        Assert.Equal(".T.", Funciones_Globales.ValorFoxPro(True))
+        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        Assert.Equal("1", Funciones_Globales.ValorFoxPro(True))
+        Assert.Equal("0", Funciones_Globales.ValorFoxPro(False))
+    End Sub
+
+    <Fact>
+    Public Sub DevuelveDTSEnviaSelectEnLaRutaSQL()
+        ServidorSuplente()
+        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+        Dim dts As New CLSdevuelveDts
+        ' Sin el SELECT (estatus distinto de 1) el servidor rechaza el texto y DevuelveDTS lanza la excepción.
+        Assert.Equal("admin", dts.DevuelveDTS("clave", "tbl00001tk", "WHERE iduser=1").Tables(0).Rows(0)(0).ToString.Trim)
+        Assert.Equal(1, dts.DevuelveDTS("top 1 *", "tbl00001tk", "", 2).Tables(0).Rows.Count)
+        Assert.Equal("NULL", dts.DevuelveValor("clave", "tbl00001tk", "WHERE iduser=-1", "S"))
+    End Sub
+End Class

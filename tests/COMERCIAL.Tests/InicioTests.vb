@@ -46,16 +46,19 @@ Public Class InicioTests
         Assert.True(tablas.existeTabla("tblaccesostks", "adEmpresaDemo"))
         Assert.True(tablas.existeTabla("planea_produccion", "adEmpresaDemo"))
 
-        ' El menú sigue a tblaccesostks del usuario en la empresa abierta.
+        ' Al abrir la empresa, verifica_datos da al usuario 1 las opciones del menú (tblActualiza);
+        ' el menú sigue a tblaccesostks: sin la fila de una opción, queda deshabilitada.
         OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         Dim mantto As New ClsManttoTablas
-        mantto.operacion("INSERT INTO tblaccesostks (iduser,idacceso,operacion,edoitem) VALUES (1,'M90000',0,1)")
+        Principal.ConfiguraPermisos()
+        Assert.True(Principal.tsmPrincipal.Items.Item("M10000").Enabled)
+        mantto.operacion("DELETE FROM tblaccesostks WHERE iduser=1 AND idacceso='M10000'")
         Try
             Principal.ConfiguraPermisos()
-            Assert.True(Principal.tsmPrincipal.Items.Item("M90000").Enabled)
             Assert.False(Principal.tsmPrincipal.Items.Item("M10000").Enabled)
+            Assert.True(Principal.tsmPrincipal.Items.Item("M90000").Enabled)
         Finally
-            mantto.operacion("DELETE FROM tblaccesostks WHERE iduser=1 AND idacceso='M90000'")
+            mantto.operacion("INSERT INTO tblaccesostks (iduser,idacceso,operacion,edoitem) VALUES (1,'M10000',0,1)")
         End Try
     End Sub
 

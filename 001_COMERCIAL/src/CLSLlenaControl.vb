@@ -4,6 +4,18 @@ Imports System.Windows.Forms
 Imports System.Data
 Imports System.Data.SqlClient
 Public Class CLSLlenaControl
+    ''' <summary>Clases de mensaje de Mensaje (tipoMsn) con los nombres que usan las formas.</summary>
+    Public Enum iTipoImagen As Short
+        Informar = 0
+        Limpiar = 0
+    End Enum
+    Public Enum msgIcono As Short
+        INFORMACION = 0
+    End Enum
+    Public Enum TipoMensaje As Short
+        MENSAJE_ADEVERTENCIA = 1
+        MENSAJE_ERROR = 2
+    End Enum
 Dim clsMiDataSet As New CLSdevuelveDts
 ''' <summary>
 ''' Backs both CurrentTime and Autorizationdate; AutorizaProceso writes it when it returns 2 after

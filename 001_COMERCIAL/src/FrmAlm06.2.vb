@@ -115,7 +115,7 @@ Partial Public Class FrmAlm06
 
         Cursor = Cursors.Arrow
     End Sub
-    Private Sub FrmAlm06_Load(sender As Object, e As EventArgs)
+    Private Sub FrmAlm06_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Cursor = Cursors.WaitCursor
 

@@ -198,7 +198,7 @@ Partial Public Class FrmAlm06
         OdbConnection.lstCapas.Clear()
     End Sub
 
-    Private Sub FrmAlm06_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmAlm06_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         Me.Close()
         Me.Dispose()
     End Sub

@@ -211,7 +211,6 @@ Partial Public Class FrmCos12
             If IsNumeric(hoja.Cells(ren, 2).Value) Then costos(Convert.ToString(hoja.Cells(ren, 1).Value).Trim) = CDbl(hoja.Cells(ren, 2).Value)
             ren += 1
         Loop
-        libro.Close()
         oApp.Quit()
         For i As Integer = 0 To dgvMp.RowCount - 1
             Dim sCodigo As String = Convert.ToString(dgvMp.Item(1, i).Value).Trim

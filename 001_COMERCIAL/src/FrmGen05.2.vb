@@ -1,13 +1,13 @@
 Partial Public Class FrmGen05
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRMGEN05_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FRMGEN05_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
         Me.Dispose()
     End Sub
 
-    Private Sub FRMGEN05_Load(sender As Object, e As EventArgs)
+    Private Sub FRMGEN05_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         rutactual = FrmPrincipal.PRutaEmpresa
         If OdbConnection.sTipoSistema = "AdminPAQ" Then

@@ -34,6 +34,9 @@ Partial Public Class FrmGen22
         If iCLSdevuelveDts Is Nothing Then iCLSdevuelveDts = New CLSdevuelveDts()
         If iCLSLlenaControl Is Nothing Then iCLSLlenaControl = New CLSLlenaControl()
         If iClsManttoTablas Is Nothing Then iClsManttoTablas = New ClsManttoTablas()
+        ' Días como los guarda la configuración de destajos (tblconfiguraciontk 661/663), en el
+        ' orden de DayOfWeek: domingo = 0.
+        If sDia Is Nothing Then sDia = New String() {"DOMINGO", "LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO"}
     End Sub
 
     ''' <summary>Deja en la salida de depuración el nombre del paso que se ejecuta.</summary>

@@ -220,7 +220,7 @@ Partial Class FrmIng14
         Me.TreeGridView1.Location = New System.Drawing.Point(35, 93)
         Me.TreeGridView1.Name = "TreeGridView1"
         Me.TreeGridView1.RowHeadersVisible = False
-        Me.TreeGridView1.RowHeadersWidth = 1
+        Me.TreeGridView1.RowHeadersWidth = 4
         Me.TreeGridView1.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
         Me.TreeGridView1.Size = New System.Drawing.Size(828, 312)
         Me.TreeGridView1.TabIndex = 53

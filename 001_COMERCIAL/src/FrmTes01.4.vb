@@ -17,8 +17,8 @@ Partial Public Class FrmTes01
         If bnd = 0 Then
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida,explo)value(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P','" & serie & "'," & partida & ",0)")
-                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida)value(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P','" & serie & "'," & partida & ")")
+                IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida,explo)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P','" & serie & "'," & partida & ",0)")
+                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P','" & serie & "'," & partida & ")")
             Else
                 IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida,explo)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P','" & serie & "'," & partida & ",0)")
                 IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P','" & serie & "'," & partida & ")")
@@ -29,7 +29,7 @@ Partial Public Class FrmTes01
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
 
                 IClsManttoTablas.operacion("UPDATE Seguimiento SET Estado=" & idEdo & ",depto='" & depto & "',Observacio=" & observ & ",Fecha={^" & fh.ToString("yyyy/MM/dd") & "} WHERE cfolio = " & Trim(Me.TxtNoPedido.Text) & " and tipodoc='P' and serie='" & serie & "' and partida=" & partida)
-                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,etiquetas,agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)value(" & Trim(Me.TxtNoPedido.Text) & "," & idEdo & ",'" & depto & "',.F.,.F.," & observ & ",{^" & fh.ToString("yyyy/MM/dd") & "},'P','" & serie & "'," & partida & ")")
+                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,etiquetas,agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & Trim(Me.TxtNoPedido.Text) & "," & idEdo & ",'" & depto & "',.F.,.F.," & observ & ",{^" & fh.ToString("yyyy/MM/dd") & "},'P','" & serie & "'," & partida & ")")
 
             Else
 

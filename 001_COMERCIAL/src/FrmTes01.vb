@@ -4,24 +4,24 @@ Partial Public Class FrmTes01
     ''' <summary>
     ''' The worker is disposed along with the form when its handle is destroyed.
     ''' </summary>
-    Private Sub FrmTes01_HandleDestroyed(sender As Object, e As EventArgs)
+    Private Sub FrmTes01_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
         Me.Dispose()
     End Sub
 
-    Private Sub Frmtes01_Load(sender As Object, e As EventArgs)
+    Private Sub Frmtes01_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dt As DataTable
         Try
             If sTipoSistema = "AdminPAQ" Then
                 decCantidad = IClsDevuelveDts.DevuelveValor("Cdecimal01", "mgw10000", "", "S").Trim
                 decPrecio = IClsDevuelveDts.DevuelveValor("Cdecimal02", "mgw10000", "", "S").Trim
                 decTipoCa = IClsDevuelveDts.DevuelveValor("Cdecimal04", "mgw10000", "", "S").Trim
-                dt = IClsDevuelveDts.DevuelveDTS("cidconce01,ccodigoc01,cnombrec01", "mgw10006", "WHERE cidconce01=2", 0).Tables("DtsSalida")
+                dt = IClsDevuelveDts.DevuelveDTS("cidconce01,ccodigoc01,cnombrec01", "mgw10006", "WHERE cidconce01=2", 0).Tables(0)
             Else
                 decCantidad = IClsDevuelveDts.DevuelveValor("CDECIMALESUNIDADES", "admParametros", "", "S").Trim
                 decPrecio = IClsDevuelveDts.DevuelveValor("CDECIMALESPRECIOVENTA", "admParametros", "", "S").Trim
                 decTipoCa = IClsDevuelveDts.DevuelveValor("CDECIMALESTIPOSCAMBIO", "admParametros", "", "S").Trim
-                dt = IClsDevuelveDts.DevuelveDTS("CIDCONCEPTODOCUMENTO,CCODIGOCONCEPTO,CNOMBRECONCEPTO", "admConceptos", "where CIDCONCEPTODOCUMENTO=2", 0).Tables("Dtssalida")
+                dt = IClsDevuelveDts.DevuelveDTS("CIDCONCEPTODOCUMENTO,CCODIGOCONCEPTO,CNOMBRECONCEPTO", "admConceptos", "where CIDCONCEPTODOCUMENTO=2", 0).Tables(0)
             End If
             ' If no concept with id 2 exists, dt has no rows and this throws. The message is shown
             ' and the background load never starts.
@@ -71,9 +71,9 @@ Partial Public Class FrmTes01
             tablas = "(Mgw10008 AS M8 LEFT JOIN MGW10010 AS M10 ON M10.CIDDOCUM01=M8.CIDDOCUM01) INNER JOIN Seguimiento ON (M8.cfolio=seguimiento.cfolio " & _
                         "and M8.cseriedo01=seguimiento.serie and M10.cnumerom01=(seguimiento.PARTIDA)*100 )"
             ' Only documents of the loaded concept whose tracked line has Estado 15 are loaded.
-            dtDocumento = IClsDevuelveDts.DevuelveDTS(campo, tablas, " WHERE M8.ciddocum02 = " & tipoDocto & " AND seguimiento.Estado = 15", 0).Tables("DtsSalida")
+            dtDocumento = IClsDevuelveDts.DevuelveDTS(campo, tablas, " WHERE M8.ciddocum02 = " & tipoDocto & " AND seguimiento.Estado = 15", 0).Tables(0)
 
-            dtProducto = IClsDevuelveDts.DevuelveDTS("CidProdu01,Ccodigop01,Cnombrep01", "mgw10005", "", 0).Tables("DtsSalida")
+            dtProducto = IClsDevuelveDts.DevuelveDTS("CidProdu01,Ccodigop01,Cnombrep01", "mgw10005", "", 0).Tables(0)
         Else
             ' The aliases give the Comercial columns the AdminPAQ names, so dtDocumento and
             ' dtProducto have the same columns on either system.
@@ -83,9 +83,9 @@ Partial Public Class FrmTes01
                     "M10.COBSERVAMOV as COBSERVA01,M8.CIDDOCUMENTO as CIDDOCUM01,M8.cseriedocumento as cseriedo01"
             tablas = "(admDocumentos AS M8 LEFT JOIN admMovimientos AS M10 ON M10.CIDDOCUMENTO=M8.CIDDOCUMENTO) INNER JOIN Seguimiento ON (M8.cfolio=seguimiento.cfolio " & _
                         "and M8.CSERIEDOCUMENTO=seguimiento.serie and M10.CNUMEROMOVIMIENTO=seguimiento.PARTIDA)"
-            dtDocumento = IClsDevuelveDts.DevuelveDTS(campo, tablas, " WHERE M8.CIDDOCUMENTODE = " & tipoDocto & " AND seguimiento.Estado = 15", 0).Tables("DtsSalida")
+            dtDocumento = IClsDevuelveDts.DevuelveDTS(campo, tablas, " WHERE M8.CIDDOCUMENTODE = " & tipoDocto & " AND seguimiento.Estado = 15", 0).Tables(0)
 
-            dtProducto = IClsDevuelveDts.DevuelveDTS("CIDPRODUCTO as CidProdu01,CCODIGOPRODUCTO as Ccodigop01,CNOMBREPRODUCTO as Cnombrep01", "admProductos", "", 0).Tables("DtsSalida")
+            dtProducto = IClsDevuelveDts.DevuelveDTS("CIDPRODUCTO as CidProdu01,CCODIGOPRODUCTO as Ccodigop01,CNOMBREPRODUCTO as Cnombrep01", "admProductos", "", 0).Tables(0)
         End If
     End Sub
 

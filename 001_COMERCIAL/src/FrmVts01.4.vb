@@ -102,7 +102,7 @@ Partial Public Class FrmVts01
                 If (mensaje) = "NULL" Then
                     Dim fechacalc As Date
                     fechacalc = Me.DgvPedidos.Item(1, i).Value
-                    Me.IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)value(" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Me.DgvPedidos.Item(4, i).Value & "," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0,.T.)")
+                    Me.IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Me.DgvPedidos.Item(4, i).Value & "," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0,.T.)")
                 End If
             Next
 
@@ -199,7 +199,7 @@ Partial Public Class FrmVts01
                                 Dim fechaServer As Date
                                 fechaServer = Me.IClsLlenaControl.FechaServer
 
-                                Me.IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)value(" &
+                                Me.IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" &
                                 folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Me.estatusPedido & ",'" & Trim(departamento) & "'," & etiquetas & "," &
                                  descon & "," & motivo & "," &
                            fechaServer.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")

@@ -233,11 +233,11 @@ Partial Public Class FrmVts01
         depto = Trim(IClsDevuelveDts.DevuelveValor("Depto", "tblconceptostk", "WHERE Ident=20 AND ctipodoc=10", "S"))
 
         If IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE cfolio = " & TxtNoPedido.Text) = False Then
-            IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)value(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
-            IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)value(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
+            IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
+            IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
         Else
             IClsManttoTablas.operacion("UPDATE Seguimiento SET Estado=" & idEdo & ",depto='" & Trim(depto) & "',Etiquetas=" & etiqueta & ",agrupa_lot=" & reetiqueta & ",Observacio=" & observ & ",Fecha=" & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio = " & TxtNoPedido.Text)
-            IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)value(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
+            IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
         End If
 
     End Sub

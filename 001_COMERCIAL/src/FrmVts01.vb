@@ -46,12 +46,12 @@ Partial Public Class FrmVts01
     ''' <summary>
     ''' Disposes the worker together with the form once its window handle is destroyed.
     ''' </summary>
-    Private Sub FrmVts01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmVts01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
         Me.Dispose()
     End Sub
 
-    Private Sub FrmVts001_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmVts001_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With Me
             Try
                 Dim rutaEmpresa As String = FrmPrincipal.PRutaEmpresa

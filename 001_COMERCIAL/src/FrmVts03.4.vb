@@ -1,7 +1,7 @@
 Partial Public Class FrmVts03
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRMVTS03_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FRMVTS03_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rutactual = FrmPrincipal.PRutaEmpresa
         ' Keeps the text before the last backslash: "C:\Data\Co1" gives "C:\Data". The path needs
         ' at least one backslash, because a length of -1 makes Mid throw.
@@ -37,7 +37,7 @@ Partial Public Class FrmVts03
     ''' <summary>
     ''' The workers are disposed together with the form when its handle is destroyed.
     ''' </summary>
-    Private Sub FRMVTS03_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FRMVTS03_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
         BackgroundWorker3.Dispose()

@@ -181,7 +181,7 @@ Partial Public Class FrmVts08
                     ' Day count from order date to production date. For example, order on the 1st
                     ' and production on the 5th gives 4, which is below a Valor of 5 and triggers
                     ' the warning, but the date is still stored.
-                    Dim dias As Integer = DateDiff(DateInterval.Day, dtpFechaPed.Text, dtpFechaProd.Text)
+                    Dim dias As Integer = DateDiff(DateInterval.Day, dtpFechaPed.Value, dtpFechaProd.Value)
 
                     If dias < validacion Then
                         ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No cuenta con los " & CInt(validacion) & " días de producción")

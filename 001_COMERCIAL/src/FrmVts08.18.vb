@@ -13,10 +13,10 @@ Partial Public Class FrmVts08
                 depto = Replace(depto, "'", "'+CHR(39)+'")
                 If IClsDevuelveDts.DevuelveValor("cfolio", "seguimiento", "where cfolio=" & lFolio & " and tipodoc='P' and serie='" & serie & "' and partida=" & i + 1, "S").Trim = "NULL" Then
                     IClsManttoTablas.operacion("INSERT INTO seguimiento(Cfolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida,explo)VALUES(" & lFolio & ",0,'" & depto & "',.T.,.T.,0," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & serie & "'," & i + 1 & ",0)")
-                    IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)value(" & lFolio & ",0,'" & depto & "',.T.,.T.,0," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & serie & "'," & i + 1 & ")")
+                    IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & lFolio & ",0,'" & depto & "',.T.,.T.,0," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & serie & "'," & i + 1 & ")")
                 Else
                     IClsManttoTablas.operacion("UPDATE seguimiento set estado=0,depto='" & depto & "',fecha=" & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio=" & lFolio & " and tipodoc='P' and serie='" & serie & "' and partida=" & i + 1)
-                    IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)value(" & lFolio & ",0,'" & depto & "',.T.,.T.,0," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & serie & "'," & i + 1 & ")")
+                    IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & lFolio & ",0,'" & depto & "',.T.,.T.,0," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & serie & "'," & i + 1 & ")")
                 End If
 
             Else

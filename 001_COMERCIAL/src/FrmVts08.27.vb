@@ -225,7 +225,7 @@ Partial Public Class FrmVts08
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                         IClsManttoTablas.operacion("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha=" & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio=" & txtFolio.Text & " and tipodoc='P' and serie='" & Txtserie.Text & "'")
                                         For i As Integer = 0 To DgvPedidos.Rows.Count - 2
-                                            IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)value(" & txtFolio.Text & ",20,'Lista de Materiales',.T.,.T.,0," & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & Txtserie.Text & "'," & i + 1 & ")")
+                                            IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & txtFolio.Text & ",20,'Lista de Materiales',.T.,.T.,0," & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & Txtserie.Text & "'," & i + 1 & ")")
                                         Next
                                     Else
                                         IClsManttoTablas.operacion("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha='" & datfechap.ToString("yyyyMMdd HH:mm:ss") & "' WHERE cfolio=" & txtFolio.Text & " and tipodoc='P' and serie='" & Txtserie.Text & "'")

@@ -23,7 +23,7 @@ Partial Public Class FrmVts08
     Public Function buscarArchivos()
         Dim carpeta = FrmPrincipal.PRutaEmpresa & "\Documentos\Pedidos\"
         If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-            carpeta = Application.Info.DirectoryPath & carpeta
+            carpeta = My.Application.Info.DirectoryPath & carpeta
         End If
         If Directory.Exists(carpeta) = False Then
             Directory.CreateDirectory(carpeta)
@@ -52,7 +52,7 @@ Partial Public Class FrmVts08
             If respuesta = 6 Then
                 Dim archivo As String = FrmPrincipal.PRutaEmpresa & "\Documentos\Pedidos\" & lswDoctos.SelectedItems(0).Text
                 If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                    archivo = Application.Info.DirectoryPath & archivo
+                    archivo = My.Application.Info.DirectoryPath & archivo
                 End If
                 ' The list item is removed only after the file deletion returns, so a failed
                 ' delete leaves the entry listed.
@@ -69,7 +69,7 @@ Partial Public Class FrmVts08
     Private Sub ListView1_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lswDoctos.MouseDoubleClick
         Try
             Dim archivo As String = FrmPrincipal.PRutaEmpresa & "\Documentos\Pedidos\" & lswDoctos.SelectedItems(0).Text
-            archivo = Application.Info.DirectoryPath & archivo
+            archivo = My.Application.Info.DirectoryPath & archivo
             System.Diagnostics.Process.Start(archivo)
 
         Catch ex As Exception

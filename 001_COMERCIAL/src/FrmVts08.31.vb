@@ -174,9 +174,9 @@ Partial Public Class FrmVts08
                         End If
                         Dim dfecha As Date = ICLSLlenaControl.FechaServer
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            Call IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)value(" & txtFolio.Text & "," & estado & ",'" & Trim(sdepto) & "'," & sEti & "," & sReEti & "," & stiposuspencion & "," & dfecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P')")
+                            Call IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(" & txtFolio.Text & "," & estado & ",'" & Trim(sdepto) & "'," & sEti & "," & sReEti & "," & stiposuspencion & "," & dfecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P')")
                         Else
-                            Call IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)value(" & txtFolio.Text & "," & estado & ",'" & Trim(sdepto) & "'," & sEti & "," & sReEti & "," & stiposuspencion & ",'" & dfecha.ToString("yyyy/MM/dd HH:mm:ss") & "','P')")
+                            Call IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(" & txtFolio.Text & "," & estado & ",'" & Trim(sdepto) & "'," & sEti & "," & sReEti & "," & stiposuspencion & ",'" & dfecha.ToString("yyyy/MM/dd HH:mm:ss") & "','P')")
                         End If
                         txtFolio.Text = ""
                         txtPwd.Text = ""

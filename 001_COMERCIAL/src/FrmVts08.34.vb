@@ -115,7 +115,7 @@ Partial Public Class FrmVts08
         End If
     End Sub
 
-    Private Sub FrmVts08_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub FrmVts08_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim bandera = True
         If LblEdo.Text = "" Then
             If TxtCodigo.Text <> "" Then

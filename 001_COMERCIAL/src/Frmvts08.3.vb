@@ -16,14 +16,14 @@ Partial Public Class FrmVts08
         End Get
     End Property
 
-    Private Sub Frmvts08_HandleDestroyed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Frmvts08_HandleDestroyed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleDestroyed
         If sTipoSistema = "AdminPAQ" Then
         Else
         End If
 
         Dispose()
     End Sub
-    Private Sub Frmvts08_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Frmvts08_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim sRutaEmpresa As String = FrmPrincipal.PRutaEmpresa
         Dim sRutaProceso As String

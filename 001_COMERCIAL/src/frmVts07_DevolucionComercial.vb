@@ -1,7 +1,7 @@
 Partial Public Class FrmVts07
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmVts07_Load(sender As Object, e As EventArgs)
+    Private Sub FrmVts07_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This switch is shared by every form in the process. With it off, WinForms no longer
         ' throws when a control is used from a thread other than the one that created it.
         Control.CheckForIllegalCrossThreadCalls = False

@@ -49,7 +49,7 @@ Public Class ClsManttoTablas
         Dim dts As New DataSet
         Try
             If (OdbConnection.sTipoSistema = "AdminPAQ") Then
-                bandera = objData.get_information_winpaq(1, "AdminPAQ").Substring(0, 2)
+                bandera = (New Librerias.RegistrySL).LeerRegistro(1, "AdminPAQ").Substring(0, 2)
                 If bandera = "\\" Then
 
                     Dim host = OdbConnection.ruta

@@ -157,14 +157,14 @@ Partial Public Class FrmAmp01
     End Sub
     Private Sub leerArchivo(ByRef sRetVal As String)
         Dim v As RegistroAdminPaq = New RegistroAdminPaq()
-        Dim cadDirEmp As String = v.get_information_winpaq(13, sTipoSistema)
+        Dim cadDirEmp As String = (New Librerias.RegistrySL).LeerRegistro(13, sTipoSistema)
         Dim directorioLorlerel As String
         Dim size As Integer = 0
         If sTipoSistema = "LORLEREL I COMERCIAL" Then
             ' Fixed 4096-character buffer of Chr(0). A longer ADUANAS section comes back
             ' truncated, and an empty section leaves it all Chr(0), so sAduanas(0) is "".
             sRetVal = New String(Chr(0), 4096)
-            directorioLorlerel = v.get_information_winpaq(2, "LORLEREL I COMERCIAL")
+            directorioLorlerel = (New Librerias.RegistrySL).LeerRegistro(2, "LORLEREL I COMERCIAL")
             Dim numBytes As Integer = GetPrivateProfileSection("ADUANAS", sRetVal, Len(sRetVal), directorioLorlerel & "\Vistas.ini")
         End If
 

@@ -63,7 +63,7 @@ Public Class FrmGen001_Empresas
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 Dim iClsInfoCW As New ClsInfoCW
                 iClsInfoCW.CompSistema()
-                OdbConnection.CreaConnection(iRegistroAdminPaq.get_information_winpaq(1, "AdminPAQ"), OdbConnection.sTipoSistema)
+                OdbConnection.CreaConnection((New Librerias.RegistrySL).LeerRegistro(1, "AdminPAQ"), OdbConnection.sTipoSistema)
                 dtsEnlaza = ClsCreaConnect.DevuelveDTS("cidempresa as CidEmpresa,cnombree01 as Cnombree01,crutadatos as CrutaDatos,crutares01 as Crutares01", "MGW00001", "WHERE cidempresa>1")
             Else
                 OdbConnection.CreaConnection(OdbConnection.sBaseDatos, OdbConnection.sTipoSistema)

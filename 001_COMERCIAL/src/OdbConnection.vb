@@ -1,4 +1,22 @@
 Module OdbConnection
+    ' Clases de mensaje, resultado de validación y códigos de consulta y de búsqueda F3 que usan las formas.
+    Public Enum TIPOMSG As Short
+        Info = 0
+        Correcto = 0
+    End Enum
+    Public Enum ERRORES As Integer
+        CORRECTO = 0
+        ENTEROMENOR = 1
+    End Enum
+    Public Enum CONSULTAS As Byte
+        PRODUCT = 0
+    End Enum
+    Public Enum CONTROLESTIPOS As Byte
+        TEXTBOX = 0
+    End Enum
+    Public Enum CONTROLESDATOS As Byte
+        [STRING] = 2
+    End Enum
 
     ''' <summary>
     ''' ANSI profile readers. Results are written into a caller-allocated string of nSize

@@ -53,7 +53,7 @@ Public Class IngenieriaTests
         Assert.Equal("0.67", EvaluaFormula("Round([A]/[B],2)", "A", "2", "B", "3").Replace(",", "."))
     End Sub
 
-    <Fact(Skip:="FrmIng14.resx necesita un ImageListStreamer con las imágenes de ImageList1 (SetKeyName 0..n); Mono no lo serializa")>
+    <Fact>
     Public Sub AnalisisDeEstructuraLlenaElArbolAlAbrirse()
         AbreEmpresaDemo()
         ClsFuncionesTK.ConsultaParametros("DELETE FROM estruc_producto WHERE idprodu01 = @p0", 1)

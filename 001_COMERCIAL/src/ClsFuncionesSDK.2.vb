@@ -120,7 +120,8 @@ Partial Public Class ClsFuncionesSDK
             End If
 
             If lngError = 0 Then
-                ReDim idMovimientos(DgvMovimiento.RowCount)
+                ' Enmienda: un elemento por renglón (con RowCount el recorrido final pasaba del último renglón).
+                ReDim idMovimientos(DgvMovimiento.RowCount - 1)
 
                 For i = 0 To DgvMovimiento.RowCount - 1
                     Dim codProd As String, precio As Double, prodBase As String, prodvers As String, prodProp As String

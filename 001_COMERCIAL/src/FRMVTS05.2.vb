@@ -42,7 +42,7 @@ Partial Public Class FrmVts05
 
     Private Sub FRMVTS05_v2_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
-        Me.Dispose()
+        If Not Me.Disposing Then Me.Dispose()
 
     End Sub
 

@@ -199,6 +199,8 @@ Partial Public Class FrmAlm06
     End Sub
 
     Private Sub FrmAlm06_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+        ' Al desecharse la forma ya se cierra: Close aquí vuelve a entrar (Mono se desborda).
+        If Disposing Then Exit Sub
         Me.Close()
         Me.Dispose()
     End Sub

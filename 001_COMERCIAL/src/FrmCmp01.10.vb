@@ -18,7 +18,7 @@ Partial Public Class FrmCmp01
         descuento = Mid(DgvCompras.Item(Cdescuento1.Index, r1).Value, 1, Len(DgvCompras.Item(Cdescuento1.Index, r1).Value) - 1)
         DgvCompras.Item(Cdescuento2.Index, r1).Value = FormatNumber((descuento / 100) * CDbl(DgvCompras.Item("Cneto", r1).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
         DgvCompras.Item(CIva.Index, r1).Value = FormatNumber(((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) * (iva / 100)), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
-        DgvCompras.Item(Ctotal.Index, r1).Value = FormatNumber((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) + CDbl(DgvCompras.Item("Civa", r1).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
+        DgvCompras.Item(Ctotal.Index, r1).Value = FormatNumber((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) + CDbl(DgvCompras.Item("CIva", r1).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
         ' The footer totals start from zero so each call reflects every row, not just the edited
         ' one.
         txtSub.Text = FormatNumber(0, OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
@@ -125,8 +125,8 @@ Partial Public Class FrmCmp01
                     ' When tax is typed by hand, the total is net plus tax and the discount
                     ' columns are not used.
                     .Item(Cneto.Index, fila).Value = FormatNumber(.Item("Ccantidad", fila).Value * .Item("Cprecio", fila).Value, decPrecio, vbFalse, vbFalse, vbFalse)
-                    .Item(CIva.Index, fila).Value = FormatNumber(.Item("Civa", fila).Value, decPrecio, vbFalse, vbFalse, vbFalse)
-                    .Item(Ctotal.Index, fila).Value = FormatNumber((CDbl(.Item("Cneto", fila).Value) + CDbl(.Item("Civa", fila).Value)), decPrecio, vbFalse, vbFalse, vbFalse)
+                    .Item(CIva.Index, fila).Value = FormatNumber(.Item("CIva", fila).Value, decPrecio, vbFalse, vbFalse, vbFalse)
+                    .Item(Ctotal.Index, fila).Value = FormatNumber((CDbl(.Item("Cneto", fila).Value) + CDbl(.Item("CIva", fila).Value)), decPrecio, vbFalse, vbFalse, vbFalse)
                     txtSub.Text = 0
                     txtIva.Text = 0
                     ' Sums all rows except the last one in the grid.

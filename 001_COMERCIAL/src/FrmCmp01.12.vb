@@ -200,7 +200,7 @@ Partial Public Class FrmCmp01
                                 ' The custom format turns "{^" and "}" into literal text, giving a
                                 ' strict date literal. "/" is replaced by the current culture's
                                 ' date separator.
-                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)value(" & Folio & "," & icontms & "," & fechaexp.ToString("{^yyyy/MM/dd}") & ",0," & dfecha.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
+                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & Folio & "," & icontms & "," & fechaexp.ToString("{^yyyy/MM/dd}") & ",0," & dfecha.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
                             End If
 
                             ' Drops the last character of the first discount cell, so "15%"

@@ -76,9 +76,9 @@ Partial Public Class FrmCmp01
                             lr_err = SDK_ADMW.fSetDatoMovimiento(nom, fecha)
                             lr_err = SDK_ADMW.fGuardaMovimiento()
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)value(" & folio & "," & pidtMov & "," & ("" & fechita.ToString("{^yyyy/MM/dd}") & "") & ",0," & fecha_server.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
+                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio & "," & pidtMov & "," & ("" & fechita.ToString("{^yyyy/MM/dd}") & "") & ",0," & fecha_server.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
                             Else
-                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)value(" & folio & "," & pidtMov & "," & ("'" & fechita.ToString("yyyy/MM/dd") & "'") & ",0," & ("'" & fecha_server.ToString("yyyy/MM/dd") & "'") & ",0,0)")
+                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio & "," & pidtMov & "," & ("'" & fechita.ToString("yyyy/MM/dd") & "'") & ",0," & ("'" & fecha_server.ToString("yyyy/MM/dd") & "'") & ",0,0)")
                             End If
                         End If
 

@@ -204,7 +204,9 @@ Partial Public Class FrmCmp01
             DgvCompras.Item(Calmacen.Index, i).Value = dato.sCodAlm_CompMRP
             DgvCompras.Item(Ccantidad.Index, i).Value = FormatNumber(dato.dCantidad_CompMRP, OdbConnection.iDecimalesUnidades)
             DgvCompras.Item(Cprecio.Index, i).Value = FormatNumber(dato.dPrecio_CompMRP, OdbConnection.iDecimalesPrecioVenta)
-            DgvCompras.Item(Cneto.Index, i).Value = FormatNumber(dato.dCantidad_CompMRP * dato.dPrecio_CompMRP, OdbConnection.iDecimalesPrecioVenta)
+            DgvCompras.Item(Cdescuento1.Index, i).Value = "0.00%"
+            DgvCompras.Item(CporcenIva.Index, i).Value = FormatNumber(iva, 0, TriState.True, TriState.False, TriState.True) & "%"
+            calculo(i)
         Next
         LblEdo.Text = If(arrOrden(n - 1, 0) = "SI", "Documento guardado", "")
     End Sub

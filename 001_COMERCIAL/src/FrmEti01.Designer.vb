@@ -630,7 +630,7 @@ Partial Class FrmEti01
         '
         Me.nudAlto.Location = New System.Drawing.Point(142, 57)
         Me.nudAlto.Maximum = New Decimal(New Integer() {655300, 0, 0, 0})
-        Me.nudAlto.Minimum = New Decimal(New Integer() {127, 0, 0, 0})
+        Me.nudAlto.Minimum = New Decimal(New Integer() {51, 0, 0, 0})
         Me.nudAlto.Name = "nudAlto"
         Me.nudAlto.Size = New System.Drawing.Size(51, 20)
         Me.nudAlto.TabIndex = 5
@@ -649,7 +649,7 @@ Partial Class FrmEti01
         '
         Me.nudAncho.Location = New System.Drawing.Point(72, 138)
         Me.nudAncho.Maximum = New Decimal(New Integer() {655296, 0, 0, 0})
-        Me.nudAncho.Minimum = New Decimal(New Integer() {262, 0, 0, 0})
+        Me.nudAncho.Minimum = New Decimal(New Integer() {110, 0, 0, 0})
         Me.nudAncho.Name = "nudAncho"
         Me.nudAncho.Size = New System.Drawing.Size(121, 20)
         Me.nudAncho.TabIndex = 8

@@ -31,9 +31,9 @@ Public Class FrmGen01
             cmbAlmacen.DisplayMember = "nombre"
             cmbAlmacen.ValueMember = "cidalmacen"
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                cmbAlmacen.DataSource = iclsDevuelveDts.DevuelveDTS("CIDALMACEN cidalmacen,CNOMBREA01 nombre", "mgw10003", "where CIDALMACEN>0", 0).Tables(0)
+                cmbAlmacen.DataSource = iclsDevuelveDts.DevuelveDTS("CIDALMACEN cidalmacen,CNOMBREA01 nombre", "mgw10003", "where CIDALMACEN>0 order by CIDALMACEN", 0).Tables(0)
             Else
-                cmbAlmacen.DataSource = iclsDevuelveDts.DevuelveDTS("CIDALMACEN cidalmacen,CNOMBREALMACEN nombre", "admAlmacenes", "where CIDALMACEN>0", 0).Tables(0)
+                cmbAlmacen.DataSource = iclsDevuelveDts.DevuelveDTS("CIDALMACEN cidalmacen,CNOMBREALMACEN nombre", "admAlmacenes", "where CIDALMACEN>0 order by CIDALMACEN", 0).Tables(0)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)

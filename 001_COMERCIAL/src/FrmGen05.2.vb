@@ -4,7 +4,7 @@ Partial Public Class FrmGen05
     Private Sub FRMGEN05_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
-        Me.Dispose()
+        If Not Me.Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FRMGEN05_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -14,8 +14,8 @@ Public Class FrmGen11
     ''' The form is disposed and closed once its window handle is gone.
     ''' </summary>
     Private Sub FrmGen10_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Me.Dispose()
-        Me.Close()
+        If Not Me.Disposing Then Me.Dispose()
+        If Not Me.Disposing AndAlso Not Me.IsDisposed Then Me.Close()
     End Sub
 
     Private Sub FrmRpt02_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

@@ -208,8 +208,8 @@ Public Class FrmGen20
 
     Private Sub DgvActividades_SelectionChanged(sender As Object, e As EventArgs) Handles DgvActividades.SelectionChanged
         Try
-            ' Mientras llenaGrid agrega renglones la selección cambia sin renglón actual todavía.
-            If DgvActividades.RowCount > 0 AndAlso DgvActividades.CurrentRow IsNot Nothing Then
+            ' Mientras llenaGrid agrega renglones la selección cambia antes de que el renglón tenga datos.
+            If DgvActividades.RowCount > 0 AndAlso DgvActividades.CurrentRow IsNot Nothing AndAlso DgvActividades.CurrentRow.Cells("cCodigoAc").Value IsNot Nothing Then
                 txtCodActiv.Text = DgvActividades.Item("cCodigoAc", DgvActividades.CurrentRow.Index).Value.ToString().Trim()
                 txtNomActiv.Text = DgvActividades.Item("cNombreAc", DgvActividades.CurrentRow.Index).Value.ToString().Trim()
                 ' Null cost or minutes are shown as empty fields.

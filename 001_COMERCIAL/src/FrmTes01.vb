@@ -6,7 +6,7 @@ Partial Public Class FrmTes01
     ''' </summary>
     Private Sub FrmTes01_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
-        Me.Dispose()
+        If Not Me.Disposing Then Me.Dispose()
     End Sub
 
     Private Sub Frmtes01_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -400,7 +400,7 @@ Partial Class FrmUti03
         Me.DataGridViewTextBoxColumn81.Name = "DataGridViewTextBoxColumn81"
         Me.DataGridViewTextBoxColumn81.ReadOnly = True
         Me.DataGridViewTextBoxColumn81.Visible = False
-        Me.DataGridViewTextBoxColumn81.Width = 75
+        Me.DataGridViewTextBoxColumn81.Width = 100
         '
         'DataGridViewTextBoxColumn82
         '
@@ -485,7 +485,7 @@ Partial Class FrmUti03
         Me.DataGridViewTextBoxColumn85.Name = "DataGridViewTextBoxColumn85"
         Me.DataGridViewTextBoxColumn85.ReadOnly = True
         Me.DataGridViewTextBoxColumn85.Visible = False
-        Me.DataGridViewTextBoxColumn85.Width = 75
+        Me.DataGridViewTextBoxColumn85.Width = 100
         '
         'DataGridViewTextBoxColumn86
         '

@@ -367,6 +367,6 @@ Public Class FrmUti03
     End Sub
 
     Private Sub FrmUti03_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Me.Disposing Then MyBase.Dispose()
     End Sub
 End Class

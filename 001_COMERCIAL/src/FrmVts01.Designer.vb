@@ -361,7 +361,7 @@ Partial Class FrmVts01
         DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DgvPedidos.RowHeadersDefaultCellStyle = DataGridViewCellStyle8
         Me.DgvPedidos.RowHeadersVisible = False
-        Me.DgvPedidos.RowHeadersWidth = 1
+        Me.DgvPedidos.RowHeadersWidth = 4
         Me.DgvPedidos.Size = New System.Drawing.Size(22076, 542)
         Me.DgvPedidos.TabIndex = 9
         '

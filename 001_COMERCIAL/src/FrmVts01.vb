@@ -48,7 +48,7 @@ Partial Public Class FrmVts01
     ''' </summary>
     Private Sub FrmVts01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
-        Me.Dispose()
+        If Not Me.Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FrmVts001_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -58,7 +58,7 @@ Partial Public Class FrmVts01
                 ' Keeps the path up to, but not including, the last backslash: "C:\Datos\Emp1" has
                 ' its last "\" at index 8, so Mid(…, 1, 8) gives "C:\Datos". A path with no
                 ' backslash gives length -1, Mid throws, and the Catch shows the error.
-                Dim nombreEmpresa As String = Mid(rutaEmpresa, 1, rutaEmpresa.LastIndexOf("\"))
+                Dim nombreEmpresa As String = If(sTipoSistema = "AdminPAQ", Mid(rutaEmpresa, 1, rutaEmpresa.LastIndexOf("\")), "CompacWAdmin")
                 ' The user key lives in the parent folder's data, so the connection is pointed
                 ' there first. It must be pointed back to the company path before any later query
                 ' runs.

@@ -43,7 +43,7 @@ Partial Public Class FrmVts03
         BackgroundWorker3.Dispose()
         BackgroundWorker4.Dispose()
         BackgroundWorker5.Dispose()
-        Me.Dispose()
+        If Not Me.Disposing Then Me.Dispose()
     End Sub
 
     Private Sub CargarDatos()

@@ -110,7 +110,7 @@ Partial Public Class FrmVts03
     End Sub
 
     Private Sub dgvEntregasP_Scroll(sender As Object, e As ScrollEventArgs) Handles dgvEntregasP.Scroll
-        If dtpFechaCam.Visible = True Then
+        If dtpFechaCam.Visible = True AndAlso dgvEntregasP.CurrentCell IsNot Nothing Then
             Dim columna As Integer = dgvEntregasP.CurrentCell.ColumnIndex
             Dim fila As Integer = dgvEntregasP.CurrentCell.RowIndex
             Dim nuevaFecha As String = Trim(dgvEntregasP(columna, fila).Value)

@@ -48,7 +48,7 @@ Partial Public Class FrmVts07
         End If
         ' Runs after the workers are released; a disposed form cannot be shown again, so each
         ' opening needs a new instance.
-        Dispose()
+        If Not Disposing Then Dispose()
 
     End Sub
 

@@ -21,7 +21,7 @@ Partial Public Class FrmVts08
         Else
         End If
 
-        Dispose()
+        If Not Disposing Then Dispose()
     End Sub
     Private Sub Frmvts08_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

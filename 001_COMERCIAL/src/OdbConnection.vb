@@ -45,6 +45,7 @@ Module OdbConnection
     Public iDecimalesUnidades As Integer
     Public iDecimalesPrecioVenta As Integer
     Public iDecimalesCostos As Integer
+    Public iDecimalesDoctos As Integer
     Public iDecimalesTipoCambio As Integer
     Public sTipo As String
     Public sTransac As String = Nothing

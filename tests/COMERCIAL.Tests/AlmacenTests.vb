@@ -22,4 +22,52 @@ Public Class AlmacenTests
         Assert.Equal(0, acceso.Invoke(frm, New Object() {opcion.Text}))
         Assert.Equal(0, acceso.Invoke(frm, New Object() {"Distribución de Rendimientos"}))
     End Sub
+
+    Private Shared Sub AbreEmpresaDemo()
+        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        OdbConnection.sInstancia = "127.0.0.1"
+        OdbConnection.sUsuario = "sa"
+        OdbConnection.sPassword = "sa"
+        OdbConnection.sBaseDatos = "adEmpresaDemo"
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
+        Call New COMERCIAL.ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+    End Sub
+
+    ' FrmGen01: el lote se crea con las unidades capturadas y una segunda carga las reemplaza.
+    <Fact>
+    Public Sub CargaDeInventarioPorLoteCreaYActualizaElLote()
+        AbreEmpresaDemo()
+        COMERCIAL.ClsFuncionesTK.ConsultaParametros("DELETE FROM acumuladolotestk WHERE lote = @p0", "LT-GEN01")
+        Using frm As New COMERCIAL.FrmGen01
+            frm.Show()
+            frm.txtCodigo.Text = "MP001"
+            frm.cmbAlmacen.SelectedIndex = 1
+            frm.txtLote.Text = "LT-GEN01"
+            frm.txtCantidad.Text = "25"
+            Assert.True(frm.Guardar())
+            frm.txtCantidad.Text = "30"
+            Assert.True(frm.Guardar())
+            frm.txtCodigo.Text = "NOEXISTE"
+            Assert.False(frm.Guardar())
+            Assert.Equal("No existe el producto", frm.LblInfo.Text)
+        End Using
+        Dim dt = COMERCIAL.ClsFuncionesTK.ConsultaParametros("SELECT Cidprodu01, Cunidades, Cidalmacen FROM acumuladolotestk WHERE lote = @p0", "LT-GEN01")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(2D, CDec(dt.Rows(0)(0)))
+        Assert.Equal(30D, CDec(dt.Rows(0)(1)))
+        Assert.Equal(2D, CDec(dt.Rows(0)(2)))
+    End Sub
+
+    ' FrmAlm06: su InitializeComponent arma los grids y su Load llena los almacenes de la materia prima.
+    <Fact>
+    Public Sub DistribucionSalidasAbreConLosAlmacenesDeLaEmpresa()
+        AbreEmpresaDemo()
+        Using frm As New COMERCIAL.FrmAlm06
+            frm.Show()
+            Assert.Equal(2, frm.cAlmacen.Items.Count)
+            Assert.Equal(13, frm.DgvEntradas.Columns.Count)
+            Assert.Equal("Salida", OdbConnection.tipoMovimiento)
+        End Using
+    End Sub
 End Class

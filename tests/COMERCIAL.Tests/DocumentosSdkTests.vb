@@ -1,0 +1,97 @@
+Imports System.Globalization
+Imports System.Text
+Imports System.Threading
+Imports Xunit
+Imports COMERCIAL
+
+' Documentos por el SDK (issue 7): alta de una Entrada con sus movimientos por
+' ClsFuncionesSDK.documentoAltonivel, como la llaman las formas de almacén, sobre la empresa demo
+' del SQL Server suplente (stubs/sqlserver, start.sh) y el SDK suplente (stubs/hostsdk); y la
+' revisión que hace CLSMovimiento del documento antes de editar un movimiento.
+Public Class DocumentosSdkTests
+
+    Private Shared ReadOnly dts As New CLSdevuelveDts
+
+    Private Shared Sub AbreEmpresaDemo()
+        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        OdbConnection.sInstancia = "127.0.0.1"
+        OdbConnection.sUsuario = "sa"
+        OdbConnection.sPassword = "sa"
+        OdbConnection.sBaseDatos = "adEmpresaDemo"
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.SNomusuario = "ADMINISTRADOR"
+        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+    End Sub
+
+    Private Shared Function Fila(registro As DataRow) As String()
+        Return registro.ItemArray.Select(Function(v) Convert.ToString(v, CultureInfo.InvariantCulture).Trim).ToArray
+    End Function
+
+    ' La Entrada de FrmAlm05 (bBanAuto=1: columnas ...Auto) con las columnas que documentoAltonivel
+    ' lee en la ruta SQL; ponFolio=1 (como FrmAlm06) evita el aviso final y deja el folio en sFolio.
+    <Fact>
+    Public Sub AltaDeEntradaConDosMovimientosPorElSdk()
+        AbreEmpresaDemo()
+        Dim cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-MX")   ' fechas dd/MM del programa
+        Try
+            Dim ultimoFolio As Double = CDbl(dts.DevuelveValor("CNOFOLIO", "admConceptos", "WHERE CCODIGOCONCEPTO='1'"))
+            Dim grd As New DataGridView With {.AllowUserToAddRows = False}
+            For Each columna As String In {"CodigoAuto", "AlmacenAuto", "CantAuto", "Codigo", "idprodu01", "Codigo2Auto", "Orden", "columna16", "Columna13", "cObserv1Auto"}
+                grd.Columns.Add(columna, columna)
+            Next
+            grd.Rows.Add("PT001", "1", 5, 0, 1, 1, "OP-1", "", "", "primera")
+            grd.Rows.Add("MP002", "2", 2.5, 0, 3, 3, "OP-1", "", "", "segunda")
+
+            Dim sdk As New ClsFuncionesSDK
+            sdk.iniciaSDK()
+            Dim resultado = sdk.documentoAltonivel(New Date(2026, 5, 14).ToString("MM/dd/yyyy"), "1", grd, "PRODUCCION", 1, "(Ninguno)", "", 1, 0, 0, "", 0, 0, 0, 1, "", 1, 1, 0)
+            sdk.terminaSDK()
+
+            Assert.Equal(0, CInt(resultado))
+            Assert.Equal(ultimoFolio + 1, CDbl(OdbConnection.sFolio))
+            Dim doc As DataRow = dts.DevuelveDTS("CIDDOCUMENTO, CIDDOCUMENTODE, CFECHA", "admDocumentos",
+                                                 "WHERE CIDCONCEPTODOCUMENTO=1 AND CFOLIO=" & OdbConnection.sFolio).Tables(0).Rows(0)
+            Assert.Equal(32, CInt(doc("CIDDOCUMENTODE")))
+            Assert.Equal(New Date(2026, 5, 14), CDate(doc("CFECHA")).Date)
+            Assert.Equal(sdk.slIdDocumento, CLng(doc("CIDDOCUMENTO")))
+            Assert.Equal(CStr(ultimoFolio + 1), dts.DevuelveValor("CNOFOLIO", "admConceptos", "WHERE CCODIGOCONCEPTO='1'"))
+
+            Dim movs As DataTable = dts.DevuelveDTS("P.CCODIGOPRODUCTO, A.CCODIGOALMACEN, M.CUNIDADES, M.CIDUNIDAD, M.CNUMEROMOVIMIENTO, M.CTEXTOEXTRA3, M.COBSERVAMOV",
+                                                    "admMovimientos M INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO INNER JOIN admAlmacenes A ON M.CIDALMACEN=A.CIDALMACEN",
+                                                    "WHERE M.CIDDOCUMENTO=" & sdk.slIdDocumento & " ORDER BY M.CNUMEROMOVIMIENTO").Tables(0)
+            Assert.Equal(2, movs.Rows.Count)
+            Assert.Equal({"PT001", "1", "5", "1", "100000", "ADMINISTRADOR", "primera"}, Fila(movs.Rows(0)))
+            Assert.Equal({"MP002", "2", "2.5", "1", "200000", "ADMINISTRADOR", "segunda"}, Fila(movs.Rows(1)))
+        Finally
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    ' FRMPLN04 revisa isEditable y cambia las unidades con CLSMovimiento.Update sobre la llave del
+    ' documento: un movimiento sin grabar no es editable, y si el SDK no encuentra el documento de la
+    ' llave, Update regresa su error, getMessage da su texto y las unidades no cambian.
+    <Fact>
+    Public Sub UpdateConDocumentoInexistenteDaElErrorDelSdk()
+        AbreEmpresaDemo()
+        Dim sdk As New ClsFuncionesSDK
+        sdk.iniciaSDK()
+        Try
+            Dim folio As Double
+            Assert.Equal(0, SDK_ADMW.fSiguienteFolio("1", "", folio))   ' folio que aún no tiene documento
+            Dim llave As New SDK_ADMW.tLlaveDocto With {
+                .aCodConcepto = Encoding.UTF8.GetBytes(Funciones_Globales.f_RellenaConBlancos("1", 30)),
+                .aSerie = Encoding.UTF8.GetBytes(Funciones_Globales.f_RellenaConBlancos("", 20)), .aFolio = folio}
+            Dim mov As New CLSMovimiento("1", "PT001", 100, 1, "Referencia", 4, "")
+
+            Assert.False(mov.isEditable)
+            Assert.Equal("No se puede realizar esta acción con un movimiento que no existe aún", mov.getMessage)
+            Assert.Equal(104, mov.Update(llave, "CUNIDADES", "9"))
+            Assert.Equal("El documento no existe.", mov.getMessage)
+            Assert.Equal(4, mov.lUnidades)
+        Finally
+            sdk.terminaSDK()
+        End Try
+    End Sub
+End Class

@@ -3,7 +3,7 @@ Partial Public Class FrmCmp02
     Inherits System.Windows.Forms.Form
 
     Private Sub FRM_MRP_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FRM_MRP_Load(sender As Object, e As EventArgs) Handles MyBase.Load

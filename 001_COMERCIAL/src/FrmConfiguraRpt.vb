@@ -5,7 +5,7 @@ Public Class FrmConfiguraRpt
     Dim ICLSConfiguraControl As New CLSConfiguraControl
 
     Private Sub FrmConfiguraRpt_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FrmConfiguraRpt_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -9,7 +9,7 @@ Partial Public Class FrmEmb01
     Private Sub FrmEmb01_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         cancelaFolio()
         BackgroundWorker1.Dispose()
-        Dispose()
+        If Not Disposing Then Dispose()
     End Sub
     ''' <summary>
     ''' Sets up the form, reads the decimal setting and starts background loading. If any step

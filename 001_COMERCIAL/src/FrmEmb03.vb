@@ -7,7 +7,7 @@ Public Class FrmEmb03
     Dim anterior As String
 
     Private Sub FrmEmb03_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub FrmTransporte_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -376,8 +376,8 @@ Public Class FrmEti01
     End Sub
 
     Private Sub FrmEti01_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Dispose(False)
-        Close()
+        If Not Disposing Then Dispose(False)
+        If Not Disposing Then Close()
     End Sub
 
     ''' <summary>

@@ -118,7 +118,7 @@ Public Class FrmGen20
     End Sub
 
     Private Sub FrmGen20_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub btnConcepto_Click(sender As Object, e As EventArgs) Handles btnConcepto.Click
@@ -402,9 +402,9 @@ Public Class FrmGen20
                 xlApp.Quit()
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
-                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xlApp)
-                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xlWorkDoc)
-                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xWm)
+                If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xlApp)
+                If System.Runtime.InteropServices.Marshal.IsComObject(xlWorkDoc) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xlWorkDoc)
+                If System.Runtime.InteropServices.Marshal.IsComObject(xWm) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xWm)
                 iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "Datos cargados y guardados", 1)
             End If
             PicMsg.Focus()

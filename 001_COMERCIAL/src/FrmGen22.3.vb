@@ -253,7 +253,7 @@ Partial Public Class FrmGen22
     ''' Disposes the form when its window handle is destroyed.
     ''' </summary>
     Private Sub FrmGen22_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     ''' <summary>

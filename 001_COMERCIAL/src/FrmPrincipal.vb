@@ -55,7 +55,7 @@ Public Class FrmPrincipal
         "I|M75007|Marbetes por orden|FrmRptIng21", "I|M75008|Reporte Kárdex Global|FrmRptIng22", "I|M75009|Órdenes de producción para seguimiento|FrmRptIng24",
         "I|M75010|Explosión de Órdenes de producción masiva|FrmRptPnl01", "I|M75011|Reporte de estatus|FrmRpEst02",
         "G|M80000|Configuración", "I|M80001|Configuraciones especiales|FrmCng01", "I|M80002|Usuarios|FrmGen07", "I|M80003|Configuración General|FrmGen08",
-        "I|M80004|Permisos|FrmCng00", "I|M80005|Accesos Directos|MenuPrinovio", "I|M80006|Dias no laborales|FrmRh01", "I|M41003|Control de Procesos",
+        "I|M80004|Permisos|FrmCng00", "I|M80005|Accesos Directos|MenuPrinovio", "I|M80006|Dias no laborales|FrmRh01", "I|M41003|Control de Procesos|FrmCng01",
         "G|M85000|Utilerías", "I|M85001|Saldo Cero|FrmGen23", "I|M85002|Migración de catálogos|FrmUti02", "I|M85003|Validación de movimientos|FrmUti01",
         "I|M85004|Validación de pedidos|FrmUti03", "I|M85005|Monitor de máximos y mínimos|FrmRpAlm02", "I|M85006|Abrir empresa|FrmGen001_Empresas",
         "G|M90000|Ayuda", "I|M90001|Acerca de...|FrmGen17", "I|M90002|Acerca de|FrmGen12", "I|M90003|Novedades de la versión|FrmGen30",

@@ -222,10 +222,10 @@ Partial Public Class FrmRptDsj01
     Private Sub FrmRptDsj01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         'Cerramos la ventana
-        Me.Close()
+        If Not Disposing Then Me.Close()
 
         'Liberamos memoria
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
 
     End Sub
 

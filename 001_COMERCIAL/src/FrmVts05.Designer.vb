@@ -397,7 +397,7 @@ Partial Class FrmVts05
         Me.Panel2.Controls.Add(Me.Label1)
         Me.Panel2.Location = New System.Drawing.Point(16777096, 16777089)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(16777089, 783)
+        Me.Panel2.Size = New System.Drawing.Size(1190, 783)
         Me.Panel2.TabIndex = 84
         '
         'Label1
@@ -816,7 +816,7 @@ Partial Class FrmVts05
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(16777208, 16777361)
+        Me.ClientSize = New System.Drawing.Size(1190, 700)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Panel8)

@@ -93,15 +93,11 @@ Module Funciones_Globales
     End Function
 
     ''' <summary>
-    ''' Escapes a value for a quoted LIKE pattern. "[" must be replaced before "%" and "_", or the
-    ''' brackets added for them would be escaped again. For example, a_b%'c becomes a[_]b[%]''c.
+    ''' Escapes a value for a quoted SQL literal: a single quote is doubled, so O'Brien becomes
+    ''' O''Brien. The callers use it in "=" comparisons, SET and LIKE alike.
     ''' </summary>
     Public Function ValidarSQL(ByVal s As String) As String
-        s = s.Replace("'", "''")
-        s = s.Replace("[", "[[]")
-        s = s.Replace("%", "[%]")
-        s = s.Replace("_", "[_]")
-        Return s
+        Return s.Replace("'", "''")
     End Function
     ''' <summary>
     ''' "AdminPAQ" (FoxPro) gets the logical literals .T./.F. Every other system type gets 1/0 for

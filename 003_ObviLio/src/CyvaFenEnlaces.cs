@@ -97,7 +97,8 @@ public class qkwryqitl { [DllImport("CyvaFenX.dll", CallingConvention = CallingC
 public class qnzyfoqnu { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int nscvgtyst(int x); }
 public class qqmdtofun { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int vvtcmzazb(int x); }
 public class qrbkhswxc { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int nnvkfffoj(int x); }
-public class rgbzdlglu { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int wqeawviae(int x); }
+public class rgbzdlglu { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int wqeawviae(int x); [DllImport("CyvaFenX.dll", EntryPoint = "wqeawviae", CallingConvention = CallingConvention.StdCall)] public static extern int wqeawviae(long x); }
+public class urvetehk { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int isxtbeqhl(int x); }
 public class rgevveyxo { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int nnodjwwnm(int x); }
 public class rgwanzhqo { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern void intrrgzyb(); }
 public class rmwmzeytt { [DllImport("CyvaFenX.dll", CallingConvention = CallingConvention.StdCall)] public static extern int kbmvfdysg(int x); }

@@ -11,3 +11,11 @@ Public Class CadenasSdkTests
         Assert.Equal("A1", COMERCIAL.Funciones_Globales.f_QuitaCaracterNulo(llave))
     End Sub
 End Class
+
+' Los textos que el usuario escribe van entre comillas en el SQL de las formas (FrmGen07, FrmIng20).
+Public Class ValidarSqlTests
+    <Fact>
+    Public Sub LaComillaSeDuplicaYElRestoQuedaIgual()
+        Assert.Equal("O''Brien a_b%", COMERCIAL.Funciones_Globales.ValidarSQL("O'Brien a_b%"))
+    End Sub
+End Class

@@ -9,6 +9,8 @@ Partial Public Class FrmAmp02
     ''' outlives the form.
     ''' </summary>
     Private Sub FRMAMP02_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
         Me.Dispose()

@@ -9,6 +9,8 @@ Partial Public Class FrmApt01
         buscaTipo()
     End Sub
     Private Sub FrmEntradaAlm_PT_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Me.bgwMovimientos.Dispose()
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
         End If

@@ -85,7 +85,7 @@ Partial Public Class FrmCmp01
                         'Grabar observaciones en MovimientosDocumentos Si se teclearon
                         Dim observacion As String = DgvCompras.Item(Cobserv.Index, i).Value
                         If observacion > "" Then
-                            campoMemo(observacion)
+                            FrmVts08.campoMemo(observacion)
                             observacion = "'" & observacion & "'"
                         Else
                             observacion = "''"
@@ -178,7 +178,7 @@ Partial Public Class FrmCmp01
                             'Grabar Observaciones por movimiento
                             Dim observac As String = DgvCompras.Item(Cobserv.Index, i).Value
                             If observac > "" Then
-                                campoMemo(observac) 'Llama a la funcion remplaza palabra 
+                                FrmVts08.campoMemo(observac) 'Llama a la funcion remplaza palabra 
                                 observac = "'" & observac & "'"
                             Else
                                 observac = "''"
@@ -224,7 +224,7 @@ Partial Public Class FrmCmp01
                 Dim fechaE As Date = FormatDateTime(dtpFechaEnt.Value, DateFormat.GeneralDate)
                 Dim Observacion As String = txtobserv.Text
                 If Observacion > "" Then
-                    campoMemo(Observacion) 'Llama a la funcion remplaza palabra 
+                    FrmVts08.campoMemo(Observacion) 'Llama a la funcion remplaza palabra 
                     Observacion = "'" & Observacion & "'"
                 Else
                     Observacion = "''"

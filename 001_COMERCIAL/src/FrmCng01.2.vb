@@ -4,6 +4,8 @@ Partial Public Class FrmCng01
     Inherits System.Windows.Forms.Form
 
     Private Sub FRMCNG01_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Dim RutaEmp As String = FrmPrincipal.PRutaEmpresa
         Dim BD As String
         Dim Dif As Integer

@@ -18,6 +18,8 @@ Partial Public Class FrmCos06
     Private expanderGroup As GroupBox
 
     Private Sub FrmCos06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Me.Dispose()
     End Sub
 

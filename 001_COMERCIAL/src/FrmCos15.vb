@@ -179,6 +179,8 @@ Public Class FrmCos15
     End Sub
 
     Private Sub FrmCos15_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Me.Dispose()
     End Sub
 

@@ -109,6 +109,8 @@ Public Class FrmGen23
     End Function
 
     Private Sub FrmGen23_HandleDestroyed(sender As Object, e As EventArgs) Handles MyBase.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Me.Dispose()
     End Sub
 

@@ -212,6 +212,8 @@ Public Class FrmIng18
     End Sub
 
     Private Sub FrmIng18_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Me.Dispose()
     End Sub
 

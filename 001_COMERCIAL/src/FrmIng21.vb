@@ -356,6 +356,8 @@ Public Class FrmIng21
     End Sub
 
     Private Sub FrmIng21_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Dispose(True)
         Me.Close()
     End Sub

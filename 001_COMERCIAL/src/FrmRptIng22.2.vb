@@ -113,6 +113,8 @@ Partial Public Class FrmRptIng22
     End Sub
 
     Private Sub FrmRptIng22_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
 
         Close()
         Me.Dispose()

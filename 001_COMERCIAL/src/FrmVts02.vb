@@ -25,6 +25,8 @@ Public Class FrmVts02
     End Sub
 
     Private Sub FRMVTS02_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
         Me.Dispose()

@@ -66,7 +66,7 @@ Partial Public Class FrmVts08
     ''' <summary>
     ''' sCadena must not be Nothing, since Contains is called on it first.
     ''' </summary>
-    Private Sub campoMemo(ByRef sCadena As String)
+    Friend Shared Sub campoMemo(ByRef sCadena As String)
         If sCadena.Contains(vbCr) Then
             Dim stringArray() As String
 

@@ -1,4 +1,8 @@
 Module OdbConnection
+    ''' <summary>Deja en la salida de depuración el sistema y la empresa con que trabajará el SDK.</summary>
+    Public Sub MostrarSDK()
+        Debug.WriteLine("SDK " & sTipoSistema & ": " & ruta)
+    End Sub
     ' Clases de mensaje, resultado de validación y códigos de consulta y de búsqueda F3 que usan las formas.
     Public Enum TIPOMSG As Short
         Info = 0
@@ -46,6 +50,8 @@ Module OdbConnection
     Public iDecimalesPrecioVenta As Integer
     Public iDecimalesCostos As Integer
     Public iDecimalesDoctos As Integer
+    ''' <summary>Modo (estatus) de DevuelveDTS de las consultas largas de FrmCmp02.</summary>
+    Public Const iDBctimeout As Byte = 0
     Public iDecimalesTipoCambio As Integer
     Public sTipo As String
     Public sTransac As String = Nothing

@@ -3,6 +3,8 @@ Partial Public Class FrmPln06
 
 
     Private Sub FrmPln06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
+        If Disposing Then Exit Sub
         Dispose(False)
         Me.Close()
     End Sub

@@ -79,6 +79,10 @@ Public Class ConfiguracionTests
     <Fact>
     Public Sub AutorizarProcesosEnFrmCng01GuardaLaSumaDeLosValoresEnAutoproces()
         AbreEmpresaDemo()
+        ' Un proceso autorizable (tblconfiguraciontk ctipodoc 110) con su valor.
+        Dim mantto As New ClsManttoTablas
+        mantto.operacion("DELETE FROM tblconfiguraciontk WHERE ctipodoc=110 AND ident=91")
+        mantto.operacion("INSERT INTO tblconfiguraciontk(ident, valor, descrip, validar, ctipodoc) VALUES (91, 4, 'Proceso de prueba', 0, 110)")
         Using frm As New FrmCng01
             Asigna(frm, "rutactual", "adEmpresaDemo")
             Asigna(frm, "rutatemp", "CompacWAdmin")
@@ -100,6 +104,7 @@ Public Class ConfiguracionTests
             Dim guardado As String = New CLSdevuelveDts().DevuelveValor("autoproces", "tbl00001tk", "WHERE iduser=" & idUser, "I")
             Call New ClsManttoTablas().operacion("UPDATE tbl00001tk SET autoproces=0 WHERE iduser=" & idUser)
             OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+            mantto.operacion("DELETE FROM tblconfiguraciontk WHERE ctipodoc=110 AND ident=91")
             Assert.Equal(CStr(esperado), guardado)
         End Using
     End Sub

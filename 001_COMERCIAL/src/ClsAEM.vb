@@ -15,7 +15,8 @@ Public Class ClsAEM
 
     Private dtsEnlaza As DataSet
     Dim dgv_menu As New DataGridView
-    Dim ODBConnection As New OleDbConnection
+    ' Enmienda: el OleDbConnection sólo existe en la ruta FoxPro (CreaConnection); Mono no puede construirlo.
+    Dim ODBConnection As OleDbConnection
     ''' <summary>
     ''' One row per menu entry, with columns 0 = idmenu, 1 = nombrem, 2 = edom ("1" when chosen, "0"
     ''' when not), 3 = image. The move, save and icon lookups only ever scan rows 0 to 7.
@@ -241,9 +242,9 @@ Public Class ClsAEM
             End If
             Return dt
         Finally
-            ' Only the OLE DB connection is closed here, and that happens on both paths. The SQL
-            ' connection stays open after the fill.
-            ODBConnection.Close()
+            ' Only the OLE DB connection is closed here (FoxPro path). The SQL connection stays open
+            ' after the fill.
+            If ODBConnection IsNot Nothing Then ODBConnection.Close()
         End Try
     End Function
     Public Sub AgregaIconosBotones(ByVal tst1 As ToolStripButton, ByVal tst2 As ToolStripButton, ByVal tst3 As ToolStripButton, ByVal tst4 As ToolStripButton, ByVal tst5 As ToolStripButton, ByVal tst6 As ToolStripButton, ByVal tst7 As ToolStripButton, ByVal tst8 As ToolStripButton, ByRef bole As String(,))
@@ -414,7 +415,7 @@ Public Class ClsAEM
                 FrmTes01.ShowDialog()
                 Exit For
             ElseIf lb = "Lista de Materiales" Then
-                FrmPln01.ShowDialog()
+                FrmIng13.ShowDialog()
                 Exit For
             ElseIf lb = "Asignación de Recursos" Then
                 FrmPln02.ShowDialog()
@@ -447,7 +448,7 @@ Public Class ClsAEM
                 FrmGen01.ShowDialog()
                 Exit For
             ElseIf lb = "Existencias de producton" Then
-                FrmGen04.ShowDialog()
+                FrmGen03.ShowDialog()
                 Exit For
             ElseIf lb = "Pizarron Electrónico" Then
                 FrmPln03.ShowDialog()
@@ -456,7 +457,7 @@ Public Class ClsAEM
                 FrmGen03.ShowDialog()
                 Exit For
             ElseIf lb = "Estructuras de Productos" Then
-                FrmIng01.ShowDialog()
+                FrmIng13.ShowDialog()
                 Exit For
             ElseIf lb = "Procesos" Then
                 FrmIng11.ShowDialog()
@@ -468,7 +469,7 @@ Public Class ClsAEM
                 FrmIng02.ShowDialog()
                 Exit For
             ElseIf lb = "Jornadas productivas" Then
-                FrmIng10.ShowDialog()
+                frmGen08.ShowDialog()
                 Exit For
             ElseIf lb = "Grupos" Then
                 FrmIng04.ShowDialog()
@@ -477,7 +478,7 @@ Public Class ClsAEM
                 FrmIng05.ShowDialog()
                 Exit For
             ElseIf lb = "Materia prima sustituta" Then
-                FrmIng06.ShowDialog()
+                FrmAmp05.ShowDialog()
                 Exit For
             ElseIf lb = "Factor de conversión" Then
                 FrmIng08.ShowDialog()
@@ -519,8 +520,8 @@ Public Class ClsAEM
         Next
     End Sub
     Public Sub cierraconex()
-        ' The connection is closed only when it is not already Closed.
-        If ODBConnection.State > 0 Then
+        ' The connection is closed only when it exists (FoxPro path) and is not already Closed.
+        If ODBConnection IsNot Nothing AndAlso ODBConnection.State > 0 Then
             ODBConnection.Close()
         End If
     End Sub

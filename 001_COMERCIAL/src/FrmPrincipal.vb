@@ -13,6 +13,7 @@ Public Class FrmPrincipal
     Public SNomusuario As String = ""
     Public Email1 As String = ""
     Public bole(7, 2) As String
+    Private ReadOnly aem As New ClsAEM
 
     Friend WithEvents tsmPrincipal As New MenuStrip
     Friend WithEvents tsAccesos As New ToolStrip
@@ -35,7 +36,7 @@ Public Class FrmPrincipal
         "G|M40000|Almacén", "I|M40001|Salidas|FrmAmp01|Salida", "I|M40002|Entradas|FrmApt01|Entrada", "I|M40003|Devoluciones|FrmApt01|Devolucion",
         "I|M40004|Sustitución de M.P|FrmAmp02", "I|M40005|Autorizar Excedentes M.P/P.T|FrmAmp04", "I|M40006|Sustitución de Mezclas|FrmAmp03",
         "I|M40007|Sustitutos múltiples|FrmAmp05", "I|M40008|Movimientos en automático|FrmAlm05", "I|M40009|Distribución de Inventario ->>Salidas|FrmAlm06",
-        "I|M40010|Distribución de Inventario ->>Entradas por devolución|FrmAlm07", "I|M40011|Modificación seguimiento Producción|FrmAlm03",
+        "I|M40010|Distribución de Inventario ->>Entradas por devolución|FrmAlm07", "I|M40011|Modificación seguimiento Producción|FrmAlm03", "I|M40012|Cargar Inventario Por lote|FrmGen01",
         "I|M44002|Entrada por compras", "I|M44003|Salida por ventas", "I|M44004|Salida por devolución", "I|M44005|Entrada por devoluciones ventas",
         "I|M44011|Anexar Producto", "I|M50026|Entrada por inventario inicial", "I|M50009|Importar desde excel", "I|M21002|Crear una partida Kárdex mayor a cero",
         "I|M21003|Saldos mayor a cero", "I|M21017|Inventarios",
@@ -147,8 +148,17 @@ Public Class FrmPrincipal
         If PRutaEmpresa = "" Then Return False
 
         ConfiguraPermisos()
+        ' Accesos directos de tksmenu en tst1…tst8, habilitados por los permisos del usuario.
+        aem.StrRutaDatos = PRutaEmpresa
+        aem.AgregaIconosBotones(tst1, tst2, tst3, tst4, tst5, tst6, tst7, tst8, bole)
+        aem.BIconos(bole, tst1, tst2, tst3, tst4, tst5, tst6, tst7, tst8)
+        aem.HabilitaBoton(tst1, tst2, tst3, tst4, tst5, tst6, tst7, tst8, Usuario, bole)
         Return True
     End Function
+
+    Private Sub tst_Click(sender As Object, e As EventArgs) Handles tst1.Click, tst2.Click, tst3.Click, tst4.Click, tst5.Click, tst6.Click, tst7.Click, tst8.Click
+        aem.ClicButtons(sender, bole)
+    End Sub
 
     ''' <summary>Habilita el menú según tblaccesostks del usuario en la empresa abierta.</summary>
     Friend Sub ConfiguraPermisos()

@@ -1,0 +1,142 @@
+Imports System.Reflection
+Imports Xunit
+Imports COMERCIAL
+
+' Ventas (issue 8): lista de precios con % de ajuste (FrmVts05), facturas / remisiones (FrmVts07 y su
+' confirmación FrmVts10), tesorería (FrmTes01) y pedidos (FrmVts08, que no abre aquí), contra la
+' empresa demo del SQL Server suplente.
+Public Class VentasTests
+
+    Private Shared Sub AbreEmpresaDemo()
+        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        OdbConnection.sInstancia = "127.0.0.1"
+        OdbConnection.sUsuario = "sa"
+        OdbConnection.sPassword = "sa"
+        OdbConnection.sBaseDatos = "adEmpresaDemo"
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 1
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
+        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+    End Sub
+
+    Private Shared Function Llama(obj As Object, metodo As String, ParamArray args As Object()) As Object
+        Return obj.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(obj, args)
+    End Function
+
+    Private Shared Function Campo(obj As Object, nombre As String) As Object
+        Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim propiedad As PropertyInfo = obj.GetType().GetProperty(nombre, banderas)
+        If propiedad IsNot Nothing Then Return propiedad.GetValue(obj)
+        Return obj.GetType().GetField(nombre, banderas).GetValue(obj)
+    End Function
+
+    Private Shared Function Sql(texto As String, ParamArray valores As Object()) As DataTable
+        Return ClsFuncionesTK.ConsultaParametros(texto, valores)
+    End Function
+
+    Private Shared Sub Espera(frm As Form, segundos As Double)
+        Dim fin As Date = Now.AddSeconds(segundos)
+        While Now < fin
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDePrecioDelClienteSeGuardaEnLaLista()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=@p0 AND CIDPRODU01=@p1", 1, 1)
+        Dim frm As New FrmVts05
+        frm.Show()
+        Espera(frm, 1)
+        CType(Campo(frm, "txtCCliente"), TextBox).Text = "C001"
+        Llama(frm, "txtCCliente_LostFocus", frm, EventArgs.Empty)
+        CType(Campo(frm, "txtCProducto"), TextBox).Text = "PT001"
+        Llama(frm, "txtCProducto_LostFocus", frm, EventArgs.Empty)
+        Assert.Equal("PRODUCTO TERMINADO UNO", CType(Campo(frm, "txtNomProducto"), TextBox).Text)
+        CType(Campo(frm, "txtDescuento"), TextBox).Text = "90"
+        Llama(frm, "tstAgregar_Click", frm, EventArgs.Empty)
+        Llama(frm, "tstGuardarCambios_Click", frm, EventArgs.Empty)
+
+        Dim dt As DataTable = Sql("SELECT descuento FROM LISTA_v2 WHERE CIDCLIEN01=@p0 AND CIDPRODU01=@p1", 1, 1)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(90D, CDec(dt.Rows(0)(0)))
+        frm.Close()
+        Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=@p0 AND CIDPRODU01=@p1", 1, 1)
+    End Sub
+    <Fact>
+    Public Sub FacturacionAbreConElTituloEnLaEtiquetaUnica()
+        AbreEmpresaDemo()
+        OdbConnection.tipoMovimiento = "Facturas"
+        Dim frm As New FrmVts07
+        frm.Show()
+        Espera(frm, 2)
+        ' bdi (diseñador), LblTitulo (carga) y lblPestaña son la misma etiqueta
+        Assert.Same(Campo(frm, "lblPestaña"), Campo(frm, "bdi"))
+        Assert.Same(Campo(frm, "lblPestaña"), Campo(frm, "LblTitulo"))
+        Assert.Equal("Embarques Para Facturar", CType(Campo(frm, "lblPestaña"), Label).Text)
+        Assert.Equal("Facturar", CType(Campo(frm, "tsbFactura"), ToolStripButton).Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FacturarSoloSigueConAceptar()
+        Dim dlg As New FrmVts10
+        dlg.Show()
+        Llama(dlg, "btnCancelar_Click", dlg, EventArgs.Empty)
+        Assert.NotEqual(0, dlg.estatusFrm)
+        dlg = New FrmVts10
+        dlg.Show()
+        Llama(dlg, "btnAceptar_Click", dlg, EventArgs.Empty)
+        Assert.Equal(0, dlg.estatusFrm)
+    End Sub
+
+    <Fact>
+    Public Sub PermisoDeFacturarSaleDeLosAccesosDelUsuario()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblaccesostks WHERE iduser=@p0 AND idacceso IN ('107','108')", 1)
+        Sql("INSERT INTO tblaccesostks (iduser, idacceso) VALUES (@p0, '107')", 1)
+        Dim frm As New FrmVts07
+        Assert.Equal(1, CInt(Llama(frm, "TraeNivel", "107")))
+        Assert.Equal(0, CInt(Llama(frm, "TraeNivel", "108")))
+        Sql("DELETE FROM tblaccesostks WHERE iduser=@p0 AND idacceso IN ('107','108')", 1)
+    End Sub
+
+    <Fact>
+    Public Sub TesoreriaAbreConLasColumnasQueRevisaLaLiberacion()
+        AbreEmpresaDemo()
+        Dim frm As New FrmTes01
+        frm.Show()
+        Espera(frm, 2)
+        Dim dgv As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+        For Each nombre As String In {"cproducto", "ID_Pedido", "Articulo", "Fecha_llegada"}
+            Assert.NotNull(dgv.Columns(nombre))
+        Next
+        Assert.Equal(11, dgv.Columns.Count)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PedidosNoAbreSinElRuntimeDeProteccion()
+        ' su diseño (InitializeComponentPart5) pasa por CyvaFenX.dll, que no hay aquí
+        Dim ex As Exception = Record.Exception(Function() New FrmVts08())
+        Assert.NotNull(ex)
+    End Sub
+    <Fact>
+    Public Sub LiberacionRechazaUnPedidoQueYaSalioDelArea()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", 9181)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto) VALUES (@p0, @p1, 'Ventas')", 9181, 50)
+        Dim frm As New FrmVts01
+        CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9181"
+        frm.GetType().GetField("claveUser", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, "admin")
+        CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+        Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
+        ' el estado se vuelve a leer al liberar (finmayorinc1): 50 > 45, fuera del área de ventas, y
+        ' no se libera aunque la contraseña sea correcta
+        Assert.Equal(50, CInt(Campo(frm, "estatusPedido")))
+        Assert.Equal("", CType(Campo(frm, "txtPwd"), TextBox).Text)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", 9181)
+    End Sub
+End Class

@@ -147,6 +147,8 @@ Public Class FrmPrincipal
         FrmGen001_Empresas.ShowDialog()
         If PRutaEmpresa = "" Then Return False
 
+        ' Mono puede dejar deshabilitada la ventana que fue dueña de varios diálogos modales seguidos.
+        Enabled = True
         ConfiguraPermisos()
         ' Accesos directos de tksmenu en tst1…tst8, habilitados por los permisos del usuario.
         aem.StrRutaDatos = PRutaEmpresa

@@ -39,7 +39,7 @@ Partial Public Class FRMPLN04
 
     Private Sub Agrupar_pedidos_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         Me.BW.Dispose()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     ''' <summary>

@@ -12,13 +12,11 @@ Public Class FrmAlm03
     Dim ValNue As Double
     Dim cantidad As Double
     Private Sub FrmApt03_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
         End If
         BackgroundWorker1.Dispose()
-        Me.Dispose()
-        Me.Close()
+        If Not Disposing Then Me.Dispose()
+        If Not Disposing Then Me.Close()
     End Sub
     Private Sub FrmApt03_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If OdbConnection.sTipoSistema = "AdminPAQ" = True Then

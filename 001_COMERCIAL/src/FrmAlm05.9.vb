@@ -136,10 +136,8 @@ Partial Public Class FrmAlm05
     End Sub
 
     Private Sub FrmAlm05_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
 
-        Me.Close()
+        If Not Disposing Then Me.Close()
 
     End Sub
 

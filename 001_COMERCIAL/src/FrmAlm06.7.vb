@@ -201,8 +201,8 @@ Partial Public Class FrmAlm06
     Private Sub FrmAlm06_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         ' Al desecharse la forma ya se cierra: Close aquí vuelve a entrar (Mono se desborda).
         If Disposing Then Exit Sub
-        Me.Close()
-        Me.Dispose()
+        If Not Disposing Then Me.Close()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub rdbConsumo_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rdbConsumo.CheckedChanged

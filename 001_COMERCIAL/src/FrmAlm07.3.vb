@@ -2,10 +2,8 @@ Partial Public Class FrmAlm07
     Inherits System.Windows.Forms.Form
 
     Private Sub FrmAlm07_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Me.Close()
-        Me.Dispose()
+        If Not Disposing Then Me.Close()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FrmAlm07_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

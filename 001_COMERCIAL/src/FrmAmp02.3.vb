@@ -9,11 +9,9 @@ Partial Public Class FrmAmp02
     ''' outlives the form.
     ''' </summary>
     Private Sub FRMAMP02_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FRM_Sus_de_MP_Load(sender As Object, e As EventArgs) Handles MyBase.Load

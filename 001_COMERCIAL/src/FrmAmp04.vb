@@ -133,11 +133,9 @@ Public Class FrmAmp04
 
     End Sub
     Private Sub FRMAMP04_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub cmbÓrdenesProd_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbÓrdenesProd.SelectionChangeCommitted

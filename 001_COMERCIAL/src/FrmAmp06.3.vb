@@ -212,7 +212,7 @@ Partial Public Class FrmAmp06
     End Sub
 
     Private Sub FrmAmp06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
 

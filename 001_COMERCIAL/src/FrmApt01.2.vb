@@ -9,15 +9,13 @@ Partial Public Class FrmApt01
         buscaTipo()
     End Sub
     Private Sub FrmEntradaAlm_PT_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         Me.bgwMovimientos.Dispose()
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
         End If
         ' This list lives on OdbConnection, not on the form, so it is emptied when this form's
         ' handle is destroyed.
         OdbConnection.lstCaracteristicas.Clear()
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FrmEntradaAlm_PT_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

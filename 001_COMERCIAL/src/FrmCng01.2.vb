@@ -4,8 +4,6 @@ Partial Public Class FrmCng01
     Inherits System.Windows.Forms.Form
 
     Private Sub FRMCNG01_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         Dim RutaEmp As String = FrmPrincipal.PRutaEmpresa
         Dim BD As String
         Dim Dif As Integer
@@ -53,7 +51,7 @@ Partial Public Class FrmCng01
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
 
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FRMCNG01_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load

@@ -271,7 +271,7 @@ Partial Public Class FrmCos01
     End Sub
     Private Sub FrmCos01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
 
     End Sub
 

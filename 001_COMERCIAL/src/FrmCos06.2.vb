@@ -18,9 +18,7 @@ Partial Public Class FrmCos06
     Private expanderGroup As GroupBox
 
     Private Sub FrmCos06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub llenarVariosGrid(ByRef concepto As String, ByRef pos As Integer, ByRef lstDgv As List(Of DataGridView), ByRef cadena As String)

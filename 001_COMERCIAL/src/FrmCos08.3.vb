@@ -5,7 +5,7 @@ Partial Public Class FrmCos08
     ''' Releases the form's resources when its window handle is destroyed.
     ''' </summary>
     Private Sub FrmCos08_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
     ''' <summary>
     ''' Fills TxtCodigo, TxtDescrip and iIdServicio from a lookup. It uses the product catalog when

@@ -13,10 +13,8 @@ Partial Public Class FrmCos10
 
     End Sub
     Private Sub FrmCos10_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         frmLocCat()
-        Me.Close()
-        Me.Dispose()
+        If Not Disposing Then Me.Close()
+        If Not Disposing Then Me.Dispose()
     End Sub
 End Class

@@ -241,9 +241,7 @@ Public Class FrmCos11
     End Sub
 
     Private Sub FrmCos11_HandleDestroyed(sender As Object, e As EventArgs) Handles MyBase.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub btnConcepto_Click(sender As Object, e As EventArgs) Handles btnConcepto.Click

@@ -61,7 +61,7 @@ Partial Public Class FrmCos13
     End Sub
     Private Sub FrmCos13_HandleDestroyed(sender As System.Object, e As System.EventArgs) Handles Me.HandleDestroyed
         System.GC.Collect()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
     Private Sub grbMovimientos_Enter(sender As System.Object, e As System.EventArgs) Handles grbMovimientos.Enter
         System.GC.Collect()

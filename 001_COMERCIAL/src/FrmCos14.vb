@@ -292,7 +292,7 @@ Public Class FrmCos14
     End Sub
 
     Private Sub FrmCos14_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub DgvGastos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvGastos.CellClick

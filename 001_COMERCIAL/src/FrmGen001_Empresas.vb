@@ -282,7 +282,7 @@ Public Class FrmGen001_Empresas
 
         Try
 
-            Me.Dispose(False)
+            If Not Disposing Then Me.Dispose(False)
 
             ' Only mode 1 does work here. It releases the connection and the SDK when bFrmEmpresa
             ' is set, and otherwise reconnects to the current company.

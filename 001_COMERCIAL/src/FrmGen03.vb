@@ -9,7 +9,7 @@ Public Class FrmGen03
     Dim BbanderaF3 As Byte = 0
     Dim Existencias As Double
     Private Sub FRMGEN03_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
     Private Sub FRMGEN03_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call ICLSConfiguraControl.InicializaForm(Me, "Consulta de lotes de producción.")

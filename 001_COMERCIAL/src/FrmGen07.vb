@@ -17,7 +17,7 @@ Public Class FrmGen07
 
   Private Sub FrmGen07_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
     OdbConnection.CreaConnection(rutaActual, OdbConnection.sTipoSistema)
-    MyBase.Dispose()
+    If Not Disposing Then MyBase.Dispose()
   End Sub
 
   Private Sub FrmUsuarios_Load(sender As Object, e As EventArgs) Handles MyBase.Load

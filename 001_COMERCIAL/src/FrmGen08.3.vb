@@ -200,7 +200,7 @@ Partial Public Class FrmGen08
         BackgroundWorker5.Dispose()
         ' The form is disposed from inside its own handle-destroyed handler, so nothing may use it
         ' after this line.
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
 
     End Sub
 

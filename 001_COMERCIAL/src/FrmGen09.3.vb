@@ -15,7 +15,7 @@ Partial Public Class FrmGen09
         Me.BackgroundWorker1.Dispose()
         Me.BackgroundWorker2.Dispose()
         Me.BackgroundWorker3.Dispose()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
 
     End Sub
 

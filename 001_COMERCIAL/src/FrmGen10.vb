@@ -25,7 +25,7 @@ Public Partial Class FrmGen10
 
     Private Sub FRMGEN10_HandleDestroyed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
     '// Evento de la Carga del Formulario //
     Private Sub FRMGEN10_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

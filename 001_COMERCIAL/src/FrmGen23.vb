@@ -109,9 +109,7 @@ Public Class FrmGen23
     End Function
 
     Private Sub FrmGen23_HandleDestroyed(sender As Object, e As EventArgs) Handles MyBase.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub tstConsulta_Click(sender As Object, e As EventArgs) Handles tstConsulta.Click

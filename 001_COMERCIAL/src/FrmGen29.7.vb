@@ -177,7 +177,7 @@ Partial Public Class FrmGen29
         Me.Close()
     End Sub
     Private Sub FrmGen29_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub rdoConsumos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoConsumos.Click

@@ -10,7 +10,7 @@ Public Class FrmIng03
     Private WithEvents bs As BindingSource = New BindingSource
 
     Private Sub FrmIng03_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub FrmMoldes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

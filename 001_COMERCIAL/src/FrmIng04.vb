@@ -14,9 +14,7 @@ Public Class FrmIng04
     Dim dtgrid As New DataTable
 
     Private Sub FrmIng04_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Dispose()
+        If Not Disposing Then Dispose()
     End Sub
 
     ''' <summary>

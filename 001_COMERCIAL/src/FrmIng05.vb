@@ -18,7 +18,7 @@ Public Class FrmIng05
     Dim rutatemp As String
 
     Private Sub FRMING05_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub FRMING05_Load(sender As Object, e As EventArgs) Handles MyBase.Load

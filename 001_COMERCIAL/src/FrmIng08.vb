@@ -14,7 +14,7 @@ Public Class FrmIng08
     End Sub
 
     Private Sub FRMING08_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub FRMING08_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

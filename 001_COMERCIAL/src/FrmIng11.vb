@@ -5,7 +5,7 @@ Public Class FrmIng11
     Dim IClsManttoTablas As New ClsManttoTablas
 
     Private Sub FrmIng11_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
     Private Sub FrmProceso_Load(sender As Object, e As EventArgs) Handles Me.Load
         ICLSLlenaControl.Mensaje(LblInfo, PictureBox2, "", 5)

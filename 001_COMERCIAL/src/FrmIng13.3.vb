@@ -3,7 +3,7 @@ Partial Public Class FrmIng13
     Inherits Form
 
     Private Sub FRMING11_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
-        Call Dispose()
+        If Not Disposing Then Call Dispose()
     End Sub
 
     Private Sub FRMPLN011_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load

@@ -33,10 +33,8 @@ Public Class FrmIng14
         End Set
     End Property
     Private Sub FrmIng14_HandleDestroyed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        MyBase.Dispose()
-        Me.Close()
+        If Not Disposing Then MyBase.Dispose()
+        If Not Disposing Then Me.Close()
     End Sub
 
     Function buscaPro(ByRef proceso As String)

@@ -22,7 +22,7 @@ Public Class FrmIng15
 #Region "Eventos"
     Private Sub FRMING15_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         BackgroundWorker1.Dispose()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
     Private Sub FRMING15_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         rutactual = FrmPrincipal.PRutaEmpresa

@@ -16,7 +16,7 @@ Public Class FrmIng17
 	Dim ColumHeader(,) As Integer
 
 	Private Sub FrmAltaProd_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-		MyBase.Dispose()
+		If Not Disposing Then MyBase.Dispose()
 	End Sub
 
 	Private Sub FrmAltaProd_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -212,9 +212,7 @@ Public Class FrmIng18
     End Sub
 
     Private Sub FrmIng18_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub tstSalir1_Click(sender As Object, e As EventArgs) Handles tstSalir1.Click

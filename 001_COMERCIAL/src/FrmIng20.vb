@@ -34,7 +34,7 @@ Public Class FrmIng20
     Private Sub FrmIng2_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         BackgroundWorker1.Dispose()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     ''' <summary>

@@ -356,9 +356,7 @@ Public Class FrmIng21
     End Sub
 
     Private Sub FrmIng21_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Dispose(True)
-        Me.Close()
+        If Not Disposing Then Dispose(True)
+        If Not Disposing Then Me.Close()
     End Sub
 End Class

@@ -63,10 +63,8 @@ Partial Public Class FrmIng22
     End Sub
 
     Private Sub FrmIng22_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Me.Dispose(1 = 1)
-        Me.Close()
+        If Not Disposing Then Me.Dispose(1 = 1)
+        If Not Disposing Then Me.Close()
     End Sub
 
     Private Sub btnFolio_Click(sender As Object, e As EventArgs) Handles btnFolio.Click

@@ -117,7 +117,7 @@ Partial Public Class FrmIng24
     End Sub
 
     Private Sub FrmIng24_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub btnAceptarEstru_Click(sender As Object, e As EventArgs) Handles btnAceptarEstru.Click

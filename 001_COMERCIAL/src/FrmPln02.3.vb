@@ -9,11 +9,9 @@ Partial Public Class FrmPln02
     End Sub
 
     Private Sub FRMPLN02_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         ' The worker is released before the form disposes itself after its handle is gone.
         bgwPedidos.Dispose()
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub FRMPLN02_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -7,7 +7,7 @@ Partial Public Class FrmPln03
     Private Sub FrmPln03_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         'se usa para dispose del background worker
         BackgroundWorker1.Dispose()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub FrmMapa_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load

@@ -15,7 +15,7 @@ Public Class FrmRh01
 
     Private Sub FRMRH01_HandleDestroyed(sender As Object, e As System.EventArgs) Handles MyBase.HandleDestroyed
         BackgroundWorker1.Dispose()
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub FrmDiasNoLaboral_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

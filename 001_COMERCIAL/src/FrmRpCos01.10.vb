@@ -144,10 +144,8 @@ Partial Public Class FrmRpCos01
     End Sub
 
     Private Sub FrmRpCos01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Me.Close()
-        Me.Dispose()
+        If Not Disposing Then Me.Close()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub cmbFolioFin_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFolioFin.SelectedIndexChanged

@@ -344,6 +344,6 @@ Public Class FrmRpCos02
     End Sub
 
     Private Sub FrmRpCos02_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 End Class

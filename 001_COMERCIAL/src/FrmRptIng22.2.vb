@@ -113,11 +113,9 @@ Partial Public Class FrmRptIng22
     End Sub
 
     Private Sub FrmRptIng22_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
 
-        Close()
-        Me.Dispose()
+        If Not Disposing Then Close()
+        If Not Disposing Then Me.Dispose()
 
     End Sub
 

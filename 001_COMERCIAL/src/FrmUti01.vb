@@ -434,7 +434,7 @@ Public Class FrmUti01
     End Sub
 
     Private Sub FrmUti01_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     ''' <summary>

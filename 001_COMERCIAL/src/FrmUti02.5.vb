@@ -46,7 +46,7 @@ Partial Public Class FrmUti02
     End Sub
 
     Private Sub FrmUti02_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub tsbAceptarObserv_Click(sender As Object, e As EventArgs) Handles tsbAceptarObserv.Click

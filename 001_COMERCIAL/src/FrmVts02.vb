@@ -25,11 +25,9 @@ Public Class FrmVts02
     End Sub
 
     Private Sub FRMVTS02_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
     Private Sub tstSalir_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstSalir.Click
         BackgroundWorker1.Dispose()

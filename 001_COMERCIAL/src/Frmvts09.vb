@@ -857,7 +857,7 @@ Public Class Frmvts09
     End Sub
 
     Private Sub Frmvts09_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
 End Class

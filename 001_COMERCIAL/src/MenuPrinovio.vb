@@ -194,6 +194,6 @@ Public Class MenuPrinovio
         End Try
     End Sub
     Private Sub MenuPrinovio_HandleDestroyedByVal(sender As Object, e As System.EventArgs) Handles MyBase.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 End Class

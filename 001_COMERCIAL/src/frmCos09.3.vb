@@ -9,10 +9,8 @@ Partial Public Class frmCos09
 
 #Region "Evento Form"
     Private Sub frmCos09_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        MyBase.Dispose()
-        Close()
+        If Not Disposing Then MyBase.Dispose()
+        If Not Disposing Then Close()
     End Sub
     Private Sub frmCos09_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try

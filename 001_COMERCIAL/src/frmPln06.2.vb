@@ -3,10 +3,8 @@ Partial Public Class FrmPln06
 
 
     Private Sub FrmPln06_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        ' Mono destruye el handle otra vez dentro de Dispose/Close: sin esta salida la llamada se repite sin fin.
-        If Disposing Then Exit Sub
-        Dispose(False)
-        Me.Close()
+        If Not Disposing Then Dispose(False)
+        If Not Disposing Then Me.Close()
     End Sub
 
     Private Sub FrmPln06_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -50,7 +50,7 @@ Public Class FrmAcceso
     Friend Function ValidaClave(ByVal sClave As String) As Boolean
         If Trim(sClave) = "" Then Return False
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-            OdbConnection.CreaConnection(iRegistroAdminPaq.get_information_winpaq(2, "AdminPAQ"), OdbConnection.sTipoSistema)
+            OdbConnection.CreaConnection((New Librerias.RegistrySL).LeerRegistro(2, "AdminPAQ"), OdbConnection.sTipoSistema)
         Else
             OdbConnection.CreaConnection(OdbConnection.sBaseDatos, OdbConnection.sTipoSistema)
         End If

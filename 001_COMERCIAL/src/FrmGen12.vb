@@ -9,7 +9,7 @@ Public Class FrmGen12
 
     Private Sub FrmGen12_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim Valor_Cadena As String
-        Valor_Cadena = iRegistroAdminPaq.get_information_winpaq(2, "xl374dys")
+        Valor_Cadena = (New Librerias.RegistrySL).LeerRegistro(2, "xl374dys")
         ICLSConfiguraControl.InicializaForm(Me, "Acerca de")
 
         ' A new identifier is generated on every load, so it differs each time the window opens.

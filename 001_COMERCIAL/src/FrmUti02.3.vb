@@ -266,13 +266,13 @@ Partial Public Class FrmUti02
         sUsuario = OdbConnection.sUsuario
         Dim sRutaDatosAdm As String = ""
         Dim sRutaActualizacionesAdm As String = ""
-        sRutaActualizacionesAdm = iRegistroAdminPaq.get_information_winpaq(1, "AdminPAQ")
+        sRutaActualizacionesAdm = (New Librerias.RegistrySL).LeerRegistro(1, "AdminPAQ")
         ' An empty result from either lookup ends the handler before any connection is created.
         If sRutaActualizacionesAdm = "" Then
             MessageBox.Show("No se encuentra instalado el AdminPaq", "Atención")
             Return
         End If
-        sRutaDatosAdm = iRegistroAdminPaq.get_information_winpaq(7, "AdminPAQ")
+        sRutaDatosAdm = (New Librerias.RegistrySL).LeerRegistro(7, "AdminPAQ")
         If sRutaDatosAdm = "" Then
             MessageBox.Show("No se encuentra la ruta de datos del AdminPaq", "Atención")
             Return

@@ -40,7 +40,7 @@ Public Class RegistroAdminPaq
     End Function
 
     Function ClsValidaVersion()
-        Dim sVersionAdminPAQ As String = get_information_winpaq(4, "AdminPAQ")
+        Dim sVersionAdminPAQ As String = (New Librerias.RegistrySL).LeerRegistro(4, "AdminPAQ")
 
         Dim PathApp As String = Reflection.Assembly.GetExecutingAssembly().Location
         Dim VersionAdminPAqCompatible As String = FileVersionInfo.GetVersionInfo(PathApp).Comments.ToString()

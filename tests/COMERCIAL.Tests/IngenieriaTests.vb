@@ -83,4 +83,19 @@ Public Class IngenieriaTests
             Assert.Equal(12.5D, CDec(filas(0)("Ciclo")))
         End Using
     End Sub
+    <Fact>
+    Public Sub CuponMuestraElCodigoDeBarrasDelFolio()
+        ' FrmIng22 dibuja el código de barras del cupón (Barcode128 sustituto) en lblCol5.
+        Dim frm As New FrmIng22
+        Llama(frm, "convert_barcode", 1234567.0)
+        Dim imagen As System.Drawing.Bitmap = CType(CType(Campo(frm, "lblCol5"), Label).Image, System.Drawing.Bitmap)
+        Dim cambios As Integer = 0
+        Dim y As Integer = imagen.Height \ 2
+        For x As Integer = 1 To imagen.Width - 1
+            If (imagen.GetPixel(x, y).R < 128) <> (imagen.GetPixel(x - 1, y).R < 128) Then cambios += 1
+        Next
+        ' Code 128 de 7 dígitos: inicio, datos, suma y fin dan decenas de barras.
+        Assert.True(cambios >= 20, "barras: " & cambios)
+    End Sub
+
 End Class

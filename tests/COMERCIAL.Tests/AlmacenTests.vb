@@ -23,17 +23,6 @@ Public Class AlmacenTests
         Assert.Equal(0, acceso.Invoke(frm, New Object() {"Distribución de Rendimientos"}))
     End Sub
 
-    Private Shared Sub AbreEmpresaDemo()
-        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
-        OdbConnection.sUsuario = "sa"
-        OdbConnection.sPassword = "sa"
-        OdbConnection.sBaseDatos = "adEmpresaDemo"
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
-        Call New COMERCIAL.ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
-        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-    End Sub
-
     ' FrmGen01: el lote se crea con las unidades capturadas y una segunda carga las reemplaza.
     <Fact>
     Public Sub CargaDeInventarioPorLoteCreaYActualizaElLote()

@@ -8,33 +8,11 @@ Imports COMERCIAL
 Public Class ComprasEmbarquesTests
 
     Private Shared Sub AbreEmpresaDemo()
-        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
-        OdbConnection.sUsuario = "sa"
-        OdbConnection.sPassword = "sa"
-        OdbConnection.sBaseDatos = "adEmpresaDemo"
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
-        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
-        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        Comun.AbreEmpresaDemo()
         ' Decimales de la configuración (FrmGen08 los pone; el inicio aún no).
         OdbConnection.iDecimalesUnidades = 2
         OdbConnection.iDecimalesPrecioVenta = 2
     End Sub
-
-    Private Shared Function Llama(obj As Object, metodo As String, ParamArray args As Object()) As Object
-        Return obj.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(obj, args)
-    End Function
-
-    Private Shared Function Campo(obj As Object, nombre As String) As Object
-        Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-        Dim propiedad As PropertyInfo = obj.GetType().GetProperty(nombre, banderas)
-        If propiedad IsNot Nothing Then Return propiedad.GetValue(obj)
-        Return obj.GetType().GetField(nombre, banderas).GetValue(obj)
-    End Function
-
-    Private Shared Function Sql(texto As String, ParamArray valores As Object()) As DataTable
-        Return ClsFuncionesTK.ConsultaParametros(texto, valores)
-    End Function
 
     <Fact>
     Public Sub UnidadDeEmbarqueNuevaSeGuardaEnElCatalogo()

@@ -7,21 +7,6 @@ Imports COMERCIAL
 ' tbl00001tk.autoproces), contra la empresa demo del SQL Server sustituto (stubs/sqlserver).
 Public Class ConfiguracionTests
 
-    Private Shared Sub AbreEmpresaDemo()
-        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
-        OdbConnection.sUsuario = "sa"
-        OdbConnection.sPassword = "sa"
-        OdbConnection.sBaseDatos = "adEmpresaDemo"
-        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
-        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
-        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-    End Sub
-
-    Private Shared Function Llama(obj As Object, metodo As String, ParamArray args As Object()) As Object
-        Return obj.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(obj, args)
-    End Function
-
     Private Shared Sub Asigna(obj As Object, campo As String, valor As Object)
         obj.GetType().GetField(campo, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(obj, valor)
     End Sub

@@ -6,17 +6,6 @@ Imports COMERCIAL
 ' iniciales de FrmCos12, contra la empresa demo del SQL Server suplente.
 Public Class CostosTests
 
-    Private Shared Sub AbreEmpresaDemo()
-        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
-        OdbConnection.sUsuario = "sa"
-        OdbConnection.sPassword = "sa"
-        OdbConnection.sBaseDatos = "adEmpresaDemo"
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
-        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
-        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-    End Sub
-
     Private Shared Function Costos(idProd As Integer) As DataTable
         Return ClsFuncionesTK.ConsultaParametros("SELECT fechacos, costo FROM tblsegcostoetks WHERE cidprodu01 = @p0 ORDER BY fechacos", idProd)
     End Function

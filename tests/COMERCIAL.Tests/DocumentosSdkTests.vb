@@ -13,15 +13,8 @@ Public Class DocumentosSdkTests
     Private Shared ReadOnly dts As New CLSdevuelveDts
 
     Private Shared Sub AbreEmpresaDemo()
-        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
-        OdbConnection.sUsuario = "sa"
-        OdbConnection.sPassword = "sa"
-        OdbConnection.sBaseDatos = "adEmpresaDemo"
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
+        Comun.AbreEmpresaDemo()
         COMERCIAL.My.MyProject.Forms.FrmPrincipal.SNomusuario = "ADMINISTRADOR"
-        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
-        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
     End Sub
 
     Private Shared Function Fila(registro As DataRow) As String()

@@ -7,29 +7,6 @@ Imports COMERCIAL
 ' sustituto, y las reglas de los pedidos agrupados (FRMPLN04).
 Public Class PlaneacionTests
 
-    Private Shared Sub AbreEmpresaDemo()
-        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
-        OdbConnection.sUsuario = "sa"
-        OdbConnection.sPassword = "sa"
-        OdbConnection.sBaseDatos = "adEmpresaDemo"
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
-        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
-        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-    End Sub
-
-    Private Shared Function Llama(obj As Object, metodo As String, ParamArray args As Object()) As Object
-        Return obj.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(obj, args)
-    End Function
-
-    Private Shared Function Campo(obj As Object, nombre As String) As Object
-        ' Los controles WithEvents son propiedades; las listas, campos.
-        Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-        Dim propiedad As PropertyInfo = obj.GetType().GetProperty(nombre, banderas)
-        If propiedad IsNot Nothing Then Return propiedad.GetValue(obj)
-        Return obj.GetType().GetField(nombre, banderas).GetValue(obj)
-    End Function
-
     <Fact>
     Public Sub VerificaTiemposSaltaElTurnoNoLaborableDeLaMaquina()
         AbreEmpresaDemo()

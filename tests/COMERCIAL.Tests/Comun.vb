@@ -1,0 +1,32 @@
+Imports System.Reflection
+
+' Lo que comparten las pruebas: abrir la empresa demo del SQL Server suplente como lo hace el inicio
+' del programa, y llegar a los miembros privados de las formas.
+Module Comun
+    Sub AbreEmpresaDemo()
+        OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        OdbConnection.sInstancia = "127.0.0.1"
+        OdbConnection.sUsuario = "sa"
+        OdbConnection.sPassword = "sa"
+        OdbConnection.sBaseDatos = "adEmpresaDemo"
+        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
+        Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+    End Sub
+
+    Function Llama(obj As Object, metodo As String, ParamArray args As Object()) As Object
+        Return obj.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(obj, args)
+    End Function
+
+    ' Los controles WithEvents son propiedades; las listas, campos.
+    Function Campo(obj As Object, nombre As String) As Object
+        Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim propiedad As PropertyInfo = obj.GetType().GetProperty(nombre, banderas)
+        If propiedad IsNot Nothing Then Return propiedad.GetValue(obj)
+        Return obj.GetType().GetField(nombre, banderas).GetValue(obj)
+    End Function
+
+    Function Sql(texto As String, ParamArray valores As Object()) As DataTable
+        Return ClsFuncionesTK.ConsultaParametros(texto, valores)
+    End Function
+End Module

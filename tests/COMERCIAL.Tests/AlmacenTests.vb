@@ -59,4 +59,56 @@ Public Class AlmacenTests
             Assert.Equal("Salida", OdbConnection.tipoMovimiento)
         End Using
     End Sub
+    ' FrmAmp05 Guardar: los sustitutos capturados para el producto quedan en sustitucionmulti y el
+    ' grid se vuelve a llenar con su idmulti.
+    <Fact>
+    Public Sub SustitutosMultiplesSeGuardanEnSustitucionmulti()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM sustitucionmulti WHERE idprodp = @p0", 1)
+        Using frm As New COMERCIAL.FrmAmp05
+            frm.Show()
+            frm.txtCodigoP.Text = "PT001"
+            GetType(COMERCIAL.FrmAmp05).GetField("sIdProd", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, "1")
+            frm.DgvPedidos.Rows.Add("MP001", "MATERIA PRIMA UNO", "2", "")
+            frm.DgvPedidos.Rows.Add("MP002", "MATERIA PRIMA DOS", "3", "")
+            frm.DgvPedidos.Rows.Add()
+            Llama(frm, "tsbGuardar_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("La transacción se realizo de forma correcta", frm.LblInfo.Text)
+            Dim dt = Sql("SELECT idprodh, idmulti FROM sustitucionmulti WHERE idprodp = @p0 ORDER BY idprodh", 1)
+            Assert.Equal({2D, 3D}, dt.Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray)
+            Assert.Equal(3, frm.DgvPedidos.Rows.Count)
+            Assert.Equal(dt.Rows(0)(1).ToString, frm.DgvPedidos.Item(3, 0).Value)
+            frm.txtCodigoP.Text = ""
+        End Using
+    End Sub
+    ' FrmAmp04 Guardar (su BackgroundWorker2): la autorización marcada en el grid de la orden queda en
+    ' bautor de planea_produccion, renglón por renglón (serie 1).
+    <Fact>
+    Public Sub AutorizacionDeExcedentesGuardaBautor()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9401)
+        For Each renglon In {New Object() {"PT001", 1, 1}, New Object() {"MP001", 2, 2}, New Object() {"MP002", 3, 2}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, codigo, idprodu01, seccion, serie, totalprod, producir, salida_act, bautor, cancel_vir) " &
+                "VALUES (@p0, 'OP-000001', 'OP', '', @p1, @p2, @p3, 1, 10, 10, 0, 0, 0)", 9401, renglon(0), renglon(1), renglon(2))
+        Next
+        Using frm As New COMERCIAL.FrmAmp04
+            ' Los renglones de la orden como los deja CargarTodosDatos (ident, bautor, tabla 1).
+            Dim datos As DataTable = Sql("SELECT ident, bautor, 1 AS tabla FROM planea_produccion WHERE orden = @p0 ORDER BY ident", 9401)
+            datos.Columns("bautor").ReadOnly = False
+            Dim orden As DataRow() = datos.Select("", "ident")
+            GetType(COMERCIAL.FrmAmp04).GetField("dtDatosProduccion", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, datos)
+            Dim hijos As DataTable = datos.Clone()
+            hijos.ImportRow(orden(1))
+            hijos.ImportRow(orden(2))
+            hijos.Rows(0)("bautor") = True
+            ' Sin Show: su Load carga la lista con STR(serie), que el SQL Server suplente no tiene.
+            frm.dgvAutoMP.BindingContext = New BindingContext
+            frm.dgvAutoMP.DataSource = hijos
+            Assert.Equal(2, frm.dgvAutoMP.RowCount)
+            GetType(COMERCIAL.FrmAmp04).GetField("identProducto", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, CInt(orden(0)("ident")))
+            Llama(frm, "GuardarModificaciones")
+        End Using
+        Dim dt = Sql("SELECT codigo, CAST(bautor AS int) FROM planea_produccion WHERE orden = @p0 ORDER BY ident", 9401)
+        Assert.Equal({"PT001|0", "MP001|1", "MP002|0"}, dt.Rows.Cast(Of DataRow).Select(Function(f) f(0).ToString.Trim & "|" & f(1).ToString).ToArray)
+    End Sub
 End Class

@@ -94,4 +94,32 @@ Public Class ConfiguracionTests
         End Using
     End Sub
 
+    ' Alta de usuario (FrmGen07: Nuevo, datos, Guardar) en tbl00001tk de CompacWAdmin.
+    <Fact>
+    Public Sub UsuarioNuevoDeFrmGen07SeGuardaEnTbl00001tk()
+        AbreEmpresaDemo()
+        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+        Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
+        ' Sin Dispose: su HandleDestroyed llama a Dispose y bajo Mono se repite sin fin.
+        Dim frm As New FrmGen07
+        Try
+            Llama(frm, "FrmUsuarios_Load", frm, EventArgs.Empty)
+            Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+            CType(Campo(frm, "txtClave"), TextBox).Text = "USRT"
+            CType(Campo(frm, "txtNombre"), TextBox).Text = "ANA"
+            CType(Campo(frm, "txtPaterno"), TextBox).Text = "PEREZ"
+            CType(Campo(frm, "txtCorreo"), TextBox).Text = "ana@ejemplo.mx"
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            frm.Hide()
+            Dim dt As DataTable = Sql("SELECT nombre, paterno, email, puerto, acceso FROM tbl00001tk WHERE clave = @p0", "USRT")
+            Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
+            Assert.Equal("ANA", dt.Rows(0)("nombre").ToString.Trim)
+            Assert.Equal("PEREZ", dt.Rows(0)("paterno").ToString.Trim)
+            Assert.Equal("ana@ejemplo.mx", dt.Rows(0)("email").ToString.Trim)
+            Assert.Equal(25, CInt(dt.Rows(0)("puerto")))
+        Finally
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        End Try
+    End Sub
+
 End Class

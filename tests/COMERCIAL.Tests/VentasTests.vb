@@ -117,4 +117,26 @@ Public Class VentasTests
         Assert.Equal("", CType(Campo(frm, "txtPwd"), TextBox).Text)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0", 9181)
     End Sub
+    <Fact>
+    Public Sub EstadoDePedidosMuestraLaBitacoraDelFolio()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9182)
+        Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=10", 9915)
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (@p0, 'LIBERADO CREDITO', 10)", 9915)
+        Sql("INSERT INTO seguimientolog (cfolio, estado, depto, fecha, tipodoc, serie, partida) VALUES (@p0, @p1, 'Tesoreria', @p2, 'P', '', 1)", 9182, 9915, Now)
+        Dim frm As New FrmGen05
+        frm.Show()
+        Espera(frm, 2)
+        CType(Campo(frm, "rbNF"), RadioButton).Checked = True
+        CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
+        CType(Campo(frm, "txtFFolio"), TextBox).Text = "9182"
+        Llama(frm, "tstConsultar_Click", frm, EventArgs.Empty)
+        Espera(frm, 2)
+        Dim dgv As DataGridView = CType(Campo(frm, "dgvRepFolio"), DataGridView)
+        Assert.Equal(1, dgv.RowCount)
+        Assert.Equal("LIBERADO CREDITO", CType(dgv.DataSource, DataTable).Rows(0)("clave").ToString.Trim)
+        frm.Close()
+        Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9182)
+        Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=10", 9915)
+    End Sub
 End Class

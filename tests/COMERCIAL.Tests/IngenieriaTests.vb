@@ -76,22 +76,6 @@ Public Class IngenieriaTests
         Assert.True(cambios >= 20, "barras: " & cambios)
     End Sub
 
-    ' Cierra los avisos modales (MsgBox) y guarda su texto; un error atrapado por la forma aparece aquí.
-    Private Shared Function CierraAvisos(avisos As List(Of String)) As Timer
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name.Contains("MessageBox") Then
-                                       Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
     Private Shared Sub Escribe(frm As Form, control As String, texto As String)
         CType(Campo(frm, control), Control).Text = texto
     End Sub

@@ -1,11 +1,14 @@
 #!/bin/bash
-# Builds the solution, starts the stand-in SQL Server, runs every test assembly under Mono with the
-# xunit console runner inside Xvfb, stops the stand-in and prints "N passed, N failed".
+# Builds the solution, starts the stand-in SQL Server (unless it runs), runs every test assembly under Mono with the
+# xunit console runner inside Xvfb, stops the stand-in it started and prints "N passed, N failed".
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
 dotnet build COMERCIAL.slnx -c Debug -v q -nologo || exit 1
-bash stubs/sqlserver/start.sh || exit 1
-trap 'bash stubs/sqlserver/stop.sh' EXIT
+# a stand-in that was already running is left running
+if ! (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; then
+  bash stubs/sqlserver/start.sh || exit 1
+  trap 'bash stubs/sqlserver/stop.sh' EXIT
+fi
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 rm -rf TestResults; mkdir -p TestResults
 for dll in tests/*/bin/Debug/net48/*.Tests.dll; do

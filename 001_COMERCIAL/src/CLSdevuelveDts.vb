@@ -68,6 +68,7 @@ Public Class CLSdevuelveDts
                 Dim drw As New SqlClient.SqlCommand(sqlcomm, OdbConnection.SQLConnection)
                 drw.CommandTimeout = 90000
                 adapter.SelectCommand = drw
+                ' Enmienda: el DataSet lleva una sola tabla; los llamadores la leen por índice (Tables(0)), no por los nombres que pedían y que ninguna ruta pone.
                 adapter.Fill(Nvodts, "Tabla")
 
             End If

@@ -49,7 +49,7 @@ Partial Public Class FrmAlm05
                                                        "INNER JOIN admDocumentos ON (PP.orden =admDocumentos.CFOLIO and PP.seriedoc=admDocumentos.CSERIEDOCUMENTO) " &
                                                        "INNER JOIN seguimiento ON (PP.orden = seguimiento.cfolio and PP.tipodoc=seguimiento.tipodoc and PP.seriedoc=seguimiento.serie and cast(SUBSTRING(pp.folio,2,2)as int)=seguimiento.partida)",
                                                        "WHERE padre='0' AND PP.serie=1 AND Cancel_vir=0 and admDocumentos.CIDCONCEPTODOCUMENTO =" & sIdConcep & " AND admDocumentos.ccancelado =0 AND admDocumentos.CUNIDADESPENDIENTES > 0 and seguimiento.estado>=21 and PP.tipodoc='P' and PP.tipodoc=seguimiento.tipodoc and bcierrecos=0 and PP.tipodoc='P' group by PP.orden,PP.folio,PP.tipodoc,pp.cnombrep01,pp.ident, PP.seriedoc",
-                                                       5).Tables("Planea_Produccion")
+                                                       5).Tables(0)
                 End If
             Else
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -58,14 +58,14 @@ Partial Public Class FrmAlm05
                                                        "INNER JOIN Mgw10008 ON (PP.orden=Mgw10008.cfolio and PP.seriedoc=Mgw10008.cseriedo01) " &
                                                        "INNER JOIN seguimiento ON (PP.orden=seguimiento.cfolio and PP.seriedoc=seguimiento.serie and PP.tipodoc=seguimiento.tipodoc and VAL(SUBSTR(folio,2,2))=seguimiento.partida)",
                                                        "WHERE padre='0' AND PP.serie=1 AND Cancel_vir=.F. and mgw10008.cidconce01 =" & sIdConcep & " AND mgw10008.ccancelado =0 AND mgw10008.cunidade01 > 0 and PP.tipodoc='P' and bcierrecos=.F.  and PP.tipodoc='P' order by PP.orden,PP.folio,PP.tipodoc",
-                                                        19).Tables("Planea_Produccion")
+                                                        19).Tables(0)
                 Else
                     dtOrdProd = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN(PP.seriedoc='' or PP.seriedoc=NULL) THEN LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(PP.tipodoc))+'_'+LTRIM(RTRIM(PP.seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
                                                        "Planea_Produccion PP " &
                                                        "INNER JOIN admDocumentos ON (PP.orden =admDocumentos.CFOLIO and pp.SERIEDOC=admDocumentos.CSERIEDOCUMENTO) " &
                                                        "INNER JOIN seguimiento ON (PP.orden = seguimiento.cfolio and PP.tipodoc=seguimiento.tipodoc and pp.SERIEDOC=seguimiento.SERIE and cast(SUBSTRING(pp.folio,2,2)as int)=seguimiento.partida)",
                                                        "WHERE padre='0' AND PP.serie=1 AND Cancel_vir=0 and admDocumentos.CIDCONCEPTODOCUMENTO =" & sIdConcep & " AND admDocumentos.ccancelado =0 AND admDocumentos.CUNIDADESPENDIENTES > 0 and bcierrecos=0  and PP.tipodoc='P'",
-                                                       19).Tables("Planea_Produccion")
+                                                       19).Tables(0)
                 End If
             End If
 
@@ -76,12 +76,12 @@ Partial Public Class FrmAlm05
                     dtPedidos = iclsDevuelveDts.DevuelveDTS("DISTINCT IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as codigo,pp.cnombrep01 descripcion,pp.ident identificador,PP.orden,PP.folio,PP.tipodoc",
                                                    "Planea_Produccion pp " &
                                                    "INNER JOIN seguimiento s on pp.orden = s.cfolio and pp.SERIEDOC = s.SERIE and pp.tipodoc = s.tipodoc",
-                                                   "WHERE pp.seccion=1 and pp.tipodoc='OP' and pp.padre='0' AND pp.serie=1 AND pp.Cancel_vir=.F. and pp.bcierrecos=.F. and s.estado >=21 group by PP.orden,PP.folio,PP.tipodoc,pp.cnombrep01,pp.ident, PP.seriedoc", 0).Tables("Planea_Produccion")
+                                                   "WHERE pp.seccion=1 and pp.tipodoc='OP' and pp.padre='0' AND pp.serie=1 AND pp.Cancel_vir=.F. and pp.bcierrecos=.F. and s.estado >=21 group by PP.orden,PP.folio,PP.tipodoc,pp.cnombrep01,pp.ident, PP.seriedoc", 0).Tables(0)
                 Else
                     dtPedidos = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc))+'_'+LTRIM(RTRIM(pp.seriedoc)) END as codigo,pp.cnombrep01 descripcion,pp.ident identificador,PP.orden,PP.folio,PP.tipodoc",
                     "Planea_Produccion pp " &
                     "INNER JOIN seguimiento s on pp.orden = s.cfolio and pp.SERIEDOC = s.SERIE and pp.tipodoc = s.tipodoc",
-                    "WHERE pp.seccion=1 and pp.tipodoc='OP' and pp.padre='0' AND pp.serie=1 AND pp.Cancel_vir=0 and pp.bcierrecos=0 and s.estado >=21 group by PP.orden,PP.folio,PP.tipodoc,pp.cnombrep01,pp.ident, PP.seriedoc", 4).Tables("Planea_Produccion")
+                    "WHERE pp.seccion=1 and pp.tipodoc='OP' and pp.padre='0' AND pp.serie=1 AND pp.Cancel_vir=0 and pp.bcierrecos=0 and s.estado >=21 group by PP.orden,PP.folio,PP.tipodoc,pp.cnombrep01,pp.ident, PP.seriedoc", 4).Tables(0)
                 End If
             Else
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -91,7 +91,7 @@ Partial Public Class FrmAlm05
                 Else
                     dtPedidos = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+'_'+LTRIM(RTRIM(seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,orden,folio,tipodoc",
                                                    "Planea_Produccion",
-                                                   "WHERE tipodoc='OP' and padre='0' AND serie=1 AND Cancel_vir=0 and bcierrecos=0 group by orden,folio,tipodoc,seriedoc,cnombrep01,ident", 0).Tables("Planea_Produccion")
+                                                   "WHERE tipodoc='OP' and padre='0' AND serie=1 AND Cancel_vir=0 and bcierrecos=0 group by orden,folio,tipodoc,seriedoc,cnombrep01,ident", 0).Tables(0)
                 End If
             End If
 
@@ -156,7 +156,7 @@ Partial Public Class FrmAlm05
                     dtComponente = iclsDevuelveDts.DevuelveDTS("admProductos.Cnombreproducto,nombre,ident,ccodigoproducto,cantidad,cantidad-ent_prod as requerido",
                                                            "Planea_Produccion INNER JOIN admProductos ON Planea_Produccion.Idprodu01=admProductos.Cidproducto INNER JOIN procesos ON planea_produccion.proceso=procesos.clave",
                                                            "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+" & sOrdProdpma & "='" & CmbOrdPro.Text.Replace("'", "''") & "' AND CTIPOPRODUCTO <> 2 AND Estado=0 AND Movdestino=0",
-                                                           4).Tables("Producto")
+                                                           4).Tables(0)
                 End If
 
 

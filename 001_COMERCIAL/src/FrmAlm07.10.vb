@@ -21,10 +21,10 @@ Partial Public Class FrmAlm07
                 btnMulti.Visible = CBool(1)
                 Dim TDtsCapas As DataTable
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    TDtsCapas = iclsDevuelveDts.DevuelveDTS("", "", "", ConexionModo).Tables("DevuelveTdts")
+                    TDtsCapas = iclsDevuelveDts.DevuelveDTS("", "", "", ConexionModo).Tables(0)
                 Else
                     TDtsCapas = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,CEXISTENCIA,cidcapa", "admcapasproducto M25 inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen",
-                                                                        "where ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(0, iRenEnter).Value).Replace("'", "''") & "' and ccodigoalmacen='" & Convert.ToString(dgvMateriaPrima.Item(1, iRenEnter).Value).Replace("'", "''") & "'", ConexionModo).Tables("DevuelveTdts")
+                                                                        "where ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(0, iRenEnter).Value).Replace("'", "''") & "' and ccodigoalmacen='" & Convert.ToString(dgvMateriaPrima.Item(1, iRenEnter).Value).Replace("'", "''") & "'", ConexionModo).Tables(0)
                     For I = 0 To TDtsCapas.Rows.Count - 1
                         ' Columns are blank, raw stock, lot, customs entry, entry date,
                         ' manufacture date, formatted stock, formatted zero and layer id. The
@@ -79,13 +79,13 @@ Partial Public Class FrmAlm07
             Dim Lserie As Integer
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 SCLAVEREG = catalogoF3("CNUMEROSERIE", "CNUMEROLOTE + '-->' + CPEDIMENTO", "CIDSERIE", "admNumerosSerie", "where CIDPRODUCTO=" & iclsDevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(1, iRenEnter).Value).Replace("'", "''") & "'", "S") & " and CESTADO=1 and ", FrmGen002_Busquedas)
-                TDtsCapas = iclsDevuelveDts.DevuelveDTS("", "", "", ConexionModo).Tables("DevuelveTdts")
+                TDtsCapas = iclsDevuelveDts.DevuelveDTS("", "", "", ConexionModo).Tables(0)
                 Lserie = iclsDevuelveDts.DevuelveValor("", "", "", "")
 
             Else
                 SCLAVEREG = catalogoF3("M32.CIDSERIE", "CNUMEROLOTE + '-->' + CPEDIMENTO", "CNUMEROSERIE", "admMovimientos M10 inner join admMovimientosSerie M36 on M10.CIDMOVIMIENTO=M36.CIDMOVIMIENTO " & _
                                        " inner join admNumerosSerie M32 on M36.CIDSERIE=M32.CIDSERIE", "where CIDDOCUMENTODE=33 and CTEXTOEXTRA1='" & Convert.ToString(dgvMateriaPrima.Item(1, iRenEnter).Value).Replace("'", "''") & "' and M10.CIDPRODUCTO=" & iclsDevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(2, iRenEnter).Value).Replace("'", "''") & "'", "S") & " and ", FrmGen002_Busquedas)
-                TDtsCapas = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,cidserie", "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto", "where CIDSERIE=" & SCLAVEREG & " and ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(0, iRenEnter).Value).Replace("'", "''") & "'", ConexionModo).Tables("DevuelveTdts")
+                TDtsCapas = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,cidserie", "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto", "where CIDSERIE=" & SCLAVEREG & " and ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(0, iRenEnter).Value).Replace("'", "''") & "'", ConexionModo).Tables(0)
                 Lserie = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admNumerosSerie M36 inner join admProductos M05 on M36.CIDPRODUCTO=M05.CIDPRODUCTO", "where CIDSERIE=" & SCLAVEREG & "", "I")
             End If
             ' Every row is scanned, the current one included. A match blanks column 1 of the

@@ -23,13 +23,13 @@ Partial Public Class FrmAlm07
             ' document.
             dtOPNew = iclsDevuelveDts.DevuelveDTS("0 as id_auto, IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as folio, pp.ident, d.cfecha as cfecha, pp.orden",
                                                   "planea_produccion pp left join mgw10008 d on pp.orden = d.CFOLIO and nvl(pp.SERIEDOC, '') = nvl(d.CSERIEDO01, '')",
-                                                  "where pp.seccion=1 AND pp.padre='0' and pp.ent_prod > 0 and pp.bcierrecos = .F. and d.CIDDOCUM02 = 2 and pp.tipodoc = 'P'", 30).Tables("datos")
+                                                  "where pp.seccion=1 AND pp.padre='0' and pp.ent_prod > 0 and pp.bcierrecos = .F. and d.CIDDOCUM02 = 2 and pp.tipodoc = 'P'", 30).Tables(0)
             ' Both queries build the same columns. The first takes tipodoc 'P' orders and the
             ' second takes 'OP' orders, so no order comes from both. Dates are read from text in
             ' day/month/year layout: the first 2 characters are the day, characters 4-5 the month
             ' and the last 4 the year.
             dtOrdProd = iclsDevuelveDts.DevuelveDTS("0 as id_auto, IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as folio, pp.ident, DATE(VAL(RIGHT(td.fecha,4)),VAL(SUBSTR(td.fecha,4,2)), VAL(LEFT(td.fecha,2))) as cfecha, pp.orden", "planea_produccion pp inner join transacciodocto td on pp.orden = td.folio and nvl(pp.SERIEDOC, '') = nvl(td.serie, '')",
-                                                    "WHERE pp.seccion=1 AND pp.padre='0' and pp.ent_prod > 0 and pp.bcierrecos = .F. and td.concep = 'OP' and pp.tipodoc = 'OP'", 0).Tables("datos")
+                                                    "WHERE pp.seccion=1 AND pp.padre='0' and pp.ent_prod > 0 and pp.bcierrecos = .F. and td.concep = 'OP' and pp.tipodoc = 'OP'", 0).Tables(0)
             ' Both tables have the same columns and no primary key, so the 'P' rows are added
             ' after the 'OP' rows.
             dtOrdProd.Merge(dtOPNew)
@@ -43,7 +43,7 @@ Partial Public Class FrmAlm07
             Next
             ' Only warehouses with an id above 0 are offered.
             dtAlm = iclsDevuelveDts.DevuelveDTS("CIDALMACEN, ltrim(rtrim(CCODIGOA01)) as CCODIGOALMACEN",
-                                                   "MGW10003", "where CIDALMACEN > 0").Tables("datos")
+                                                   "MGW10003", "where CIDALMACEN > 0").Tables(0)
 
         Else
             ' UNION drops duplicate rows and style 103 reads dates as dd/mm/yyyy. The final select
@@ -57,11 +57,11 @@ Partial Public Class FrmAlm07
                                                     From planea_produccion pp inner join transacciodocto td on pp.orden = td.folio and isnull(pp.SERIEDOC, '') = isnull(td.serie, '')
                                                     WHERE pp.seccion=1 AND pp.padre='0' and pp.ent_prod>0 and pp.bcierrecos=0 and td.concep = 'OP' and pp.tipodoc = 'OP'
                                                     ) select row_number() OVER (ORDER BY orden) as id_auto, folio, ident, cfecha",
-                                                        "op", "order by orden", 0).Tables("datos")
+                                                        "op", "order by orden", 0).Tables(0)
 
             'Carga Mi dt con los datos que necesito en mi Combo
             dtAlm = iclsDevuelveDts.DevuelveDTS("CIDALMACEN, ltrim(rtrim(CCODIGOALMACEN)) as CCODIGOALMACEN",
-                                                   "admAlmacenes", "where CIDALMACEN > 0").Tables("datos")
+                                                   "admAlmacenes", "where CIDALMACEN > 0").Tables(0)
         End If
 
 

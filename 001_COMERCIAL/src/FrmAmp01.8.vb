@@ -40,11 +40,11 @@ Partial Public Class FrmAmp01
                 Dim sqldtstotal As DataTable
 
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    sqldtstotal = iclsDevuelveDts.DevuelveDTS("", "", "").Tables("DatosDocumento")
+                    sqldtstotal = iclsDevuelveDts.DevuelveDTS("", "", "").Tables(0)
                 Else
                     ' Each value has its single quotes doubled so it stays inside its SQL string
                     ' literal.
-                    sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,CEXISTENCIA,cidcapa", "admcapasproducto M25 inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" + txtCodMp.Text.Replace("'", "''") + "' and ccodigoalmacen='" + cmbAlmMp.Text.Replace("'", "''") + "'").Tables("DatosDocumento")
+                    sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,CEXISTENCIA,cidcapa", "admcapasproducto M25 inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" + txtCodMp.Text.Replace("'", "''") + "' and ccodigoalmacen='" + cmbAlmMp.Text.Replace("'", "''") + "'").Tables(0)
                     ' Each row has a blank first cell and the layer id last. Stock is shown with
                     ' iDecimalesUnidades decimals, and the entered quantity starts at zero. With 2
                     ' decimals and comma grouping, 1234.5 shows as 1,234.50.
@@ -66,10 +66,10 @@ Partial Public Class FrmAmp01
                     ' Product and warehouse come from columns 2 and 3 of the current component row
                     ' here, but from columns 0 and 4 in the other serial query.
                     sqldtstotal = iclsDevuelveDts.DevuelveDTS("CNUMEROSERIE,CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,M32.cidserie", "admMovimientos M10 inner join admMovimientosSerie M36 on M10.CIDMOVIMIENTO=M36.CIDMOVIMIENTO " &
-                                                              " inner join admNumerosSerie M32 on M36.CIDSERIE=M32.CIDSERIE inner join admproductos M05 on M32.CIDPRODUCTO=M05.CIDPRODUCTO inner join admalmacenes M03 on M32.cidalmacen=M03.cidalmacen", "where CIDDOCUMENTODE=33 and M10.CTEXTOEXTRA1='" & txtOrdProd.Text.Replace("'", "''") & "' and M05.ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(2, iRenEnter).Value), "'", "''") & "' and CCODIGOALMACEN='" & Replace(Convert.ToString(DgvComponente.Item(3, iRenEnter).Value), "'", "''") & "'").Tables("DatosDocumento")
+                                                              " inner join admNumerosSerie M32 on M36.CIDSERIE=M32.CIDSERIE inner join admproductos M05 on M32.CIDPRODUCTO=M05.CIDPRODUCTO inner join admalmacenes M03 on M32.cidalmacen=M03.cidalmacen", "where CIDDOCUMENTODE=33 and M10.CTEXTOEXTRA1='" & txtOrdProd.Text.Replace("'", "''") & "' and M05.ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(2, iRenEnter).Value), "'", "''") & "' and CCODIGOALMACEN='" & Replace(Convert.ToString(DgvComponente.Item(3, iRenEnter).Value), "'", "''") & "'").Tables(0)
                 Else
                     sqldtstotal = iclsDevuelveDts.DevuelveDTS("CNUMEROSERIE, CPEDIMENTO, CFECHAPEDIMENTO, CNUMEROLOTE, CFECHAFABRICACION, CFECHACADUCIDAD, cidserie",
-                                                              "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto inner join admAlmacenes M03 on M32.CIDALMACEN=M03.CIDALMACEN", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(0, iRenEnter).Value), "'", "''") & "' and CESTADO=1 and CCODIGOALMACEN='" & Replace(Convert.ToString(DgvComponente.Item(4, iRenEnter).Value), "'", "''") & "'").Tables("DatosDocumento")
+                                                              "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto inner join admAlmacenes M03 on M32.CIDALMACEN=M03.CIDALMACEN", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(0, iRenEnter).Value), "'", "''") & "' and CESTADO=1 and CCODIGOALMACEN='" & Replace(Convert.ToString(DgvComponente.Item(4, iRenEnter).Value), "'", "''") & "'").Tables(0)
                 End If
                 For i As Integer = 0 To sqldtstotal.Rows.Count - 1
                     If CDbl(stipo) = 28 Then
@@ -92,18 +92,18 @@ Partial Public Class FrmAmp01
                 Dim sqldtstotal As DataTable
 
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    sqldtstotal = iclsDevuelveDts.DevuelveDTS("", "", "").Tables("DatosDocumento")
+                    sqldtstotal = iclsDevuelveDts.DevuelveDTS("", "", "").Tables(0)
                 Else
                     If sMovimiento = "Entrada" Then
                         ' On an entry, the quantity shown is the movement's CUNIDADES for this
                         ' order rather than current stock.
-                        sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,M10.CUNIDADES,M25.cidcapa", "admMovimientos M10 inner join admMovimientosCapas M28 on M10.CIDMOVIMIENTO=M28.CIDMOVIMIENTO inner join admCapasProducto M25 on M28.CIDCAPA=M25.CIDCAPA inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(0, iRenEnter).Value), "'", "''") & "' and ccodigoalmacen='" & Replace(Convert.ToString(DgvComponente.Item(3, iRenEnter).Value), "'", "''") & "' and M10.CTEXTOEXTRA1='" & txtOrdProd.Text.Replace("'", "''") & "' and CIDDOCUMENTODE=33").Tables("DatosDocumento")
+                        sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,M10.CUNIDADES,M25.cidcapa", "admMovimientos M10 inner join admMovimientosCapas M28 on M10.CIDMOVIMIENTO=M28.CIDMOVIMIENTO inner join admCapasProducto M25 on M28.CIDCAPA=M25.CIDCAPA inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(0, iRenEnter).Value), "'", "''") & "' and ccodigoalmacen='" & Replace(Convert.ToString(DgvComponente.Item(3, iRenEnter).Value), "'", "''") & "' and M10.CTEXTOEXTRA1='" & txtOrdProd.Text.Replace("'", "''") & "' and CIDDOCUMENTODE=33").Tables(0)
                     ElseIf banAgregaMp = 1 Then
                         ' Only layers with stock above zero are offered. In add mode the product
                         ' comes from the component row, otherwise from the text box and combo.
-                        sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,CEXISTENCIA,cidcapa", "admcapasproducto M25 inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(0, iRenEnter).Value), "'", "''") & "' and ccodigoalmacen='" & Replace(Convert.ToString(DgvComponente.Item(3, iRenEnter).Value), "'", "''") & "' and CEXISTENCIA>0").Tables("DatosDocumento")
+                        sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,CEXISTENCIA,cidcapa", "admcapasproducto M25 inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item(0, iRenEnter).Value), "'", "''") & "' and ccodigoalmacen='" & Replace(Convert.ToString(DgvComponente.Item(3, iRenEnter).Value), "'", "''") & "' and CEXISTENCIA>0").Tables(0)
                     Else
-                        sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,CEXISTENCIA,cidcapa", "admcapasproducto M25 inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" + txtCodMp.Text.Replace("'", "''") + "' and ccodigoalmacen='" + cmbAlmMp.Text.Replace("'", "''") + "' and CEXISTENCIA>0").Tables("DatosDocumento")
+                        sqldtstotal = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,CEXISTENCIA,cidcapa", "admcapasproducto M25 inner join admproductos M05 on M25.cidproducto=M05.cidproducto inner join admalmacenes M03 on M25.cidalmacen=M03.cidalmacen", "where ccodigoproducto='" + txtCodMp.Text.Replace("'", "''") + "' and ccodigoalmacen='" + cmbAlmMp.Text.Replace("'", "''") + "' and CEXISTENCIA>0").Tables(0)
                     End If
                     For i As Integer = 0 To sqldtstotal.Rows.Count - 1
                         'pCPEDIMENTO,pCFECHAPEDIMENTO,pCNUMEROLOTE,pCFECHAFABRICACION,pCFECHACADUCIDAD,pCEXISTENCIA,ccidcapa

@@ -7,33 +7,33 @@ Partial Public Class FrmApt01
             'Se llena datatable con informacion de materiales en ordenes de producción
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',ALLTRIM(STR(orden,50))+ALLTRIM(folio + '->' + tipodoc),ALLTRIM(STR(orden,50))+ALLTRIM(folio) + '->' + ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)) as codigo,M.Ccodigop01,M.Cnombrep01,M.Cidprodu01,U.Cnombreu01,P.Ident", "Planea_Produccion as P INNER JOIN MGW10005 as M ON P.Idprodu01=M.Cidprodu01 INNER JOIN Mgw10026 as U ON M.Cidunida01=U.Cidunidad", _
-                                                           "WHERE seccion=1 OR seccion=2").Tables("DATOS")
+                                                           "WHERE seccion=1 OR seccion=2").Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio+'->'+tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as codigo,M.CCODIGOPRODUCTO,M.CNOMBREPRODUCTO,M.CIDPRODUCTO,U.CNOMBREUNIDAD,P.Ident", "Planea_Produccion as P INNER JOIN admProductos as M ON P.Idprodu01=M.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso as U ON M.CIDUNIDADBASE=U.Cidunidad", _
-                                                           "WHERE seccion=1 OR seccion=2").Tables("DATOS")
+                                                           "WHERE seccion=1 OR seccion=2").Tables(0)
             Else
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(PP.orden,50)+PP.folio))+'->'+PP.tipodoc as codigo,OP.ProductKey,OP.ProductName,OP.ProductID,OP.unit,PP.Ident", "Planea_Produccion PP INNER JOIN orgProduct OP ON PP.Idprodu01=OP.ProductID", _
-                                                          "WHERE seccion=1 OR seccion=2").Tables("DATOS")
+                                                          "WHERE seccion=1 OR seccion=2").Tables(0)
             End If
             'Se llena datatable con informacion de ordenes de producción
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtOrdProd = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',allTRIM(STR(orden,50)) + allTRIM(folio) + '->' + tipodoc,allTRIM(STR(orden,50)) + allTRIM(folio) + '->' + ALLTRI(tipodoc)+'_'+ALLTRIM(seriedoc)) as codigo,cnombrep01 Descripcion,ident identificador,orden,folio,tipodoc", "Planea_Produccion INNER JOIN Mgw10008 ON (Planea_Produccion.orden =Mgw10008.cfolio and Planea_Produccion.seriedoc =Mgw10008.cseriedo01)",
-                                                        "WHERE padre='0' AND estado=0 AND Cancel_vir=.F. and mgw10008.cidconce01=" & sIdConcep & " AND mgw10008.ccancelado =0 AND serie=1 AND (mgw10008.cunidade01 >= 0 OR  mgw10008.cimporte02=1) and tipodoc='P' and bcierrecos=.F.").Tables("DATOS")
+                                                        "WHERE padre='0' AND estado=0 AND Cancel_vir=.F. and mgw10008.cidconce01=" & sIdConcep & " AND mgw10008.ccancelado =0 AND serie=1 AND (mgw10008.cunidade01 >= 0 OR  mgw10008.cimporte02=1) and tipodoc='P' and bcierrecos=.F.").Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 dtOrdProd = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio+'->'+tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as codigo,cnombrep01 Descripcion,ident identificador,orden,folio,tipodoc", "Planea_Produccion INNER JOIN admDocumentos ON (Planea_Produccion.orden=admDocumentos.cfolio and Planea_Produccion.seriedoc=admDocumentos.CSERIEDOCUMENTO)",
-                                                        "WHERE padre='0' AND estado=0 AND Cancel_vir=0 and admDocumentos.CIDCONCEPTODOCUMENTO=" & sIdConcep & " AND admDocumentos.ccancelado =0 AND serie=1 AND (admDocumentos.CUNIDADESPENDIENTES >= 0 OR  admDocumentos.CIMPORTEEXTRA2=1) and tipodoc='P' and bcierrecos=0").Tables("DATOS")
+                                                        "WHERE padre='0' AND estado=0 AND Cancel_vir=0 and admDocumentos.CIDCONCEPTODOCUMENTO=" & sIdConcep & " AND admDocumentos.ccancelado =0 AND serie=1 AND (admDocumentos.CUNIDADESPENDIENTES >= 0 OR  admDocumentos.CIMPORTEEXTRA2=1) and tipodoc='P' and bcierrecos=0").Tables(0)
             Else
                 dtOrdProd = iclsDevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(PP.orden,50)+PP.folio))+'->'+PP.tipodoc as codigo,cnombrep01 Descripcion,ident identificador", "Planea_Produccion PP INNER JOIN docDocument D ON PP.orden =D.DocumentID", _
-                                                       "WHERE PP.padre='0' AND PP.estado=0 AND PP.Cancel_vir=0 AND D.DocumentTypeID=40 AND D.CancelledOn is NULL AND PP.serie=1 AND (D.StatusDeliveryID = 3) AND PP.tipodoc='P' AND PP.bcierrecos=0 AND D.OwnedBusinessEntityID = " & OdbConnection.iIdEmpresa & "").Tables("DATOS")
+                                                       "WHERE PP.padre='0' AND PP.estado=0 AND PP.Cancel_vir=0 AND D.DocumentTypeID=40 AND D.CancelledOn is NULL AND PP.serie=1 AND (D.StatusDeliveryID = 3) AND PP.tipodoc='P' AND PP.bcierrecos=0 AND D.OwnedBusinessEntityID = " & OdbConnection.iIdEmpresa & "").Tables(0)
             End If
 
             'Se llena datatable con las ordenes de produccion
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dt2 = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',allTRIM(STR(orden,50)) + allTRIM(Planea_Produccion.folio) + '->' + ALLTRIM(tipodoc),allTRIM(STR(orden,50)) + allTRIM(Planea_Produccion.folio + '->' + tipodoc+'_'+seriedoc)) as codigo,cnombrep01 Descripcion,ident identificador,orden,Planea_Produccion.folio,Planea_Produccion.tipodoc ", "Planea_Produccion INNER JOIN transacciodocto ON (Planea_Produccion.orden=transacciodocto.folio and Planea_Produccion.seriedoc=transacciodocto.serie)",
-                                                  "WHERE tipodoc='OP' and afecta='0' and padre='0' AND Planea_Produccion.serie=1 AND Cancel_vir=.F. and bcierrecos=.F.").Tables("DATOS")
+                                                  "WHERE tipodoc='OP' and afecta='0' and padre='0' AND Planea_Produccion.serie=1 AND Cancel_vir=.F. and bcierrecos=.F.").Tables(0)
             Else
                 dt2 = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden,50)+Planea_Produccion.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+Planea_Produccion.folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as codigo,cnombrep01 Descripcion,ident identificador,orden,Planea_Produccion.folio,tipodoc", "Planea_Produccion INNER JOIN transacciodocto ON (Planea_Produccion.orden=transacciodocto.folio and Planea_Produccion.seriedoc=transacciodocto.serie)",
-                                                  "WHERE tipodoc='OP' and afecta='0'  and padre='0' AND Planea_Produccion.serie=1 AND Cancel_vir=0 and bcierrecos=0").Tables("DATOS")
+                                                  "WHERE tipodoc='OP' and afecta='0'  and padre='0' AND Planea_Produccion.serie=1 AND Cancel_vir=0 and bcierrecos=0").Tables(0)
             End If
 
             For I As Integer = 0 To dt2.Rows.Count - 1
@@ -41,9 +41,9 @@ Partial Public Class FrmApt01
             Next
             'Se llena datatable con los lotes de ordenes de produccion
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                dt2 = iclsDevuelveDts.DevuelveDTS("DISTINCT allTRIM(STR(orden,50)) + allTRIM(folio) as lote", "Planea_Produccion", "WHERE folio like 'X%' AND padre='0' AND estado=0").Tables("DATOS")
+                dt2 = iclsDevuelveDts.DevuelveDTS("DISTINCT allTRIM(STR(orden,50)) + allTRIM(folio) as lote", "Planea_Produccion", "WHERE folio like 'X%' AND padre='0' AND estado=0").Tables(0)
             Else
-                dt2 = iclsDevuelveDts.DevuelveDTS("DISTINCT RTRIM(LTRIM(STR(orden,50)+folio)) as lote", "Planea_Produccion", "WHERE folio like 'X%' AND padre='0' AND estado=0").Tables("DATOS")
+                dt2 = iclsDevuelveDts.DevuelveDTS("DISTINCT RTRIM(LTRIM(STR(orden,50)+folio)) as lote", "Planea_Produccion", "WHERE folio like 'X%' AND padre='0' AND estado=0").Tables(0)
             End If
             For I As Integer = 0 To dt2.Rows.Count - 1
                 dtOrdProd.Rows.Add(dt2.Rows(I).ItemArray)

@@ -120,7 +120,7 @@ Partial Public Class FrmEmb01
                             Else
 
                                 If MsgBox("El pedido ya ha sido embarcado,Desea eliminar el (los) embraque(s)", 1024) = 1 Then
-                                    Dim resp As DataTable = IClsDevuelveDts.DevuelveDTS("Cidprodu01,cantidad,lote,Cidalmacen", "mov_embarque", "WHERE pedido=" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 1).Tables("Datos")
+                                    Dim resp As DataTable = IClsDevuelveDts.DevuelveDTS("Cidprodu01,cantidad,lote,Cidalmacen", "mov_embarque", "WHERE pedido=" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 1).Tables(0)
 
                                     Dim acumLote As String
                                     Dim totAcum As Double

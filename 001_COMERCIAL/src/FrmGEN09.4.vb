@@ -52,7 +52,7 @@ Partial Public Class FrmGen09
                     1
                 )
             End If
-            dtDatosProduccion = ds.Tables("d")
+            dtDatosProduccion = ds.Tables(0)
 
             'DATOS PARA SERIES
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -77,7 +77,7 @@ Partial Public Class FrmGen09
                     "LEFT JOIN FECHA_CLIENTE FC ON PP.CIDMOVIM01 = FC.CIDMOVIM01 " &
                     "LEFT JOIN DIAS_NO_LABORALES DNL ON DNL.MAQUINA = PP.MAQUINA AND (DNL.fecha between PP.FINICIAL  AND PP.FFINAL) AND " &
                     "DNL.idtblconce = 2 ", "", 1
-                ).Tables("llenaseries")
+                ).Tables(0)
             Else
                 dtseries = ICLSDevuelveDts.DevuelveDTS(
                     "PS.Ident,PS.Identpp,PS.seccion,M5.CCODIGOPRODUCTO AS codigo,M5.CNOMBREPRODUCTO AS nombre,M8.CRAZONSOCIAL AS cliente,DNL.FECHA AS fecha_manto,RTRIM(LTRIM(PS.padre)) AS padrePP,RTRIM(LTRIM(PS.codigo)) AS codigoPP, " &
@@ -88,7 +88,7 @@ Partial Public Class FrmGen09
                                 "PS.bautor,PS.idprodu01b,PS.movdestino,PP.orden AS ordenPP,RTRIM(LTRIM(PP.folio)) AS folioPP,PP.mpreserva,PP.statord",
                     "planeaseries PS inner join PLANEA_PRODUCCION PP on pp.ident =ps.Identpp LEFT JOIN admProductos M5 ON M5.CIDPRODUCTO = PS.IDPRODU01 LEFT JOIN admDocumentos M8 ON PP.ORDEN = M8.CFOLIO AND M8.CIDCONCEPTODOCUMENTO = 2 LEFT JOIN FECHA_CLIENTE FC ON PP.CIDMOVIM01 = FC.CIDMOVIM01 LEFT JOIN DIAS_NO_LABORALES DNL ON DNL.MAQUINA = PP.MAQUINA AND (DNL.fecha between PP.FINICIAL  AND PP.FFINAL) AND DNL.idtblconce = 2",
                     "", 1
-                ).Tables("llenaseries")
+                ).Tables(0)
             End If
 
             ' An empty end date arrives as the day-zero date of the database. It is matched by its
@@ -105,10 +105,10 @@ Partial Public Class FrmGen09
                 ' The inner join drops log entries whose product is missing from the catalog. The
                 ' left join keeps entries without a reason, leaving descrip_rep null.
                 dtDatosPlaneacion = ICLSDevuelveDts.DevuelveDTS("LP.USUARIO, M5.CCODIGOP01 AS codigo, M5.CNOMBREP01 AS producto, LP.ORDEN, MR.DESCRIP AS descrip_rep, LP.TIPO_REP, LP.ORDEN_MOV, LP.FECHA, LP.HORAS_EXT",
-                                                                "LOG_REPROGRAMA LP INNER JOIN MGW10005 M5 ON LP.PRODUCTO = M5.CIDPRODU01 " & "LEFT JOIN MOTIVO_REP MR ON LP.MOTIVO = MR.ident ", "", 1).Tables("t")
+                                                                "LOG_REPROGRAMA LP INNER JOIN MGW10005 M5 ON LP.PRODUCTO = M5.CIDPRODU01 " & "LEFT JOIN MOTIVO_REP MR ON LP.MOTIVO = MR.ident ", "", 1).Tables(0)
             Else
                 dtDatosPlaneacion = ICLSDevuelveDts.DevuelveDTS("LP.USUARIO,M5.CCODIGOPRODUCTO AS codigo,M5.CNOMBREPRODUCTO AS producto,LP.ORDEN,MR.DESCRIP AS descrip_rep,LP.TIPO_REP,LP.ORDEN_MOV,LP.FECHA,LP.HORAS_EXT",
-                                                                "LOG_REPROGRAMA LP INNER JOIN admProductos M5 ON LP.PRODUCTO = M5.CIDPRODUCTO LEFT JOIN MOTIVO_REP MR ON LP.MOTIVO = MR.ident", "", 1).Tables("t")
+                                                                "LOG_REPROGRAMA LP INNER JOIN admProductos M5 ON LP.PRODUCTO = M5.CIDPRODUCTO LEFT JOIN MOTIVO_REP MR ON LP.MOTIVO = MR.ident", "", 1).Tables(0)
             End If
             'FIN DATOS PARA REPROGRAMAR
 

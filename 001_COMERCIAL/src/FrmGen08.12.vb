@@ -138,7 +138,7 @@ Partial Public Class FrmGen08
                     Dim IdNoLaboral As Integer = CInt(Me.dgvCatGDNLaborales.Item("DNident", Tupla).Value)
                     ' Loads the calendar dates recorded under this non-working concept. If there
                     ' are none, the entry is deleted without further checks.
-                    Dim DtsEventosCalendario As DataTable = ICLSDevuelveDts.DevuelveDTS(" fecha ", " dias_no_laborales ", " WHERE idtblconce=" & IdNoLaboral, 46).Tables("dias_no_laborales")
+                    Dim DtsEventosCalendario As DataTable = ICLSDevuelveDts.DevuelveDTS(" fecha ", " dias_no_laborales ", " WHERE idtblconce=" & IdNoLaboral, 46).Tables(0)
                     If DtsEventosCalendario.Rows.Count > 0 Then
                         For i = 0 To DtsEventosCalendario.Rows.Count - 1
                             Dim sFechaRegistroEliminar As String

@@ -95,8 +95,8 @@ Partial Public Class FrmGen08
                 Else
                     dtsConc = ICLSDevuelveDts.DevuelveDTS("ID AS codigo, Value AS descrip, 'False' AS selec", "vwcboDocumentType", "where Section = 'Productos' and ID = 17")
                 End If
-                dgvCatAConcep.DataSource = dtsConc.Tables("info")
-                dttCatAConcep = dtsConc.Tables("cteinfo")
+                dgvCatAConcep.DataSource = dtsConc.Tables(0)
+                dttCatAConcep = dtsConc.Tables(0)
             ElseIf InStr(1, DescripcionAgr, "Entrada", CompareMethod.Text) > 0 Then
                 Dim dtsConc As New DataSet
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -106,8 +106,8 @@ Partial Public Class FrmGen08
                 Else
                     dtsConc = ICLSDevuelveDts.DevuelveDTS("ID AS codigo, Value AS descrip, 'False' AS selec", "vwcboDocumentType", "where Section = 'Productos' and ID = 16")
                 End If
-                dgvCatAConcep.DataSource = dtsConc.Tables("info")
-                dttCatAConcep = dtsConc.Tables("cteinfo")
+                dgvCatAConcep.DataSource = dtsConc.Tables(0)
+                dttCatAConcep = dtsConc.Tables(0)
             Else
                 Dim dtsAlma As New DataSet
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -120,8 +120,8 @@ Partial Public Class FrmGen08
                     End If
                 End If
 
-                dgvCatAConcep.DataSource = dtsAlma.Tables("info")
-                dttCatAConcep = dtsAlma.Tables("cteinfo")
+                dgvCatAConcep.DataSource = dtsAlma.Tables(0)
+                dttCatAConcep = dtsAlma.Tables(0)
             End If
             ICLSLlenaControl.TrimDataGridView(dgvCatAConcep)
             ' Rows are matched and saved by the hidden codigo; only the description is shown.

@@ -20,11 +20,11 @@ Partial Public Class FrmGen29
                 ' full date, so one status can yield several rows within the same month.
                 dtavanze = iclsDevuelveDts.DevuelveDTS("clave as nombre ,count(ident) as total ,MONTH( M08.CFECHA) as mes",
                                                    "tblconceptostk CO inner join seguimiento SE on CO.ident=SE.estado inner join mgw10008 M08 on (SE.cfolio=M08.CFOLIO and SE.tipodoc='P')",
-                                                   "where ctipodoc=10 and YEAR(M08.CFECHA)=" & nudAnio.Value & " group by clave,M08.CFECHA", 0).Tables("dts")
+                                                   "where ctipodoc=10 and YEAR(M08.CFECHA)=" & nudAnio.Value & " group by clave,M08.CFECHA", 0).Tables(0)
                 ' TD.FECHA passes through CTOD before MONTH and YEAR are applied to it.
                 dtestatus = iclsDevuelveDts.DevuelveDTS("clave nombre,count(ident) Total,MONTH(CTOD(TD.FECHA)) Mes",
                                                    "tblconceptostk CO inner join seguimiento SE on CO.ident=SE.estado inner join transacciodocto TD on (SE.cfolio=TD.FOLIO and SE.tipodoc='OP')",
-                                                   "where TD.concep='OP' and YEAR(CTOD(TD.fecha))=" & nudAnio.Value & " group by clave,TD.FECHA", 0).Tables("dts")
+                                                   "where TD.concep='OP' and YEAR(CTOD(TD.fecha))=" & nudAnio.Value & " group by clave,TD.FECHA", 0).Tables(0)
                 ' A row from dtavanze whose nombre and total both equal an existing dtestatus row
                 ' is added into that row's total. Any other row is appended with its own nombre,
                 ' total and mes.
@@ -65,7 +65,7 @@ Partial Public Class FrmGen29
                             select clave nombre,count(ident) Total,MONTH( TD.FECHA) Mes 
                             from tblconceptostk CO inner join seguimiento SE on CO.ident=SE.estado inner join transacciodocto TD on (SE.cfolio=TD.FOLIO and SE.tipodoc='OP') 
                             where TD.concep='OP' and YEAR(TD.fecha)=" & nudAnio.Value & " group by clave,MONTH( TD.FECHA)) T1",
-                                                        "group by nombre,Mes order by mes,nombre", 0).Tables("dts")
+                                                        "group by nombre,Mes order by mes,nombre", 0).Tables(0)
             End If
 
             ChartEstadisticas.Series.Clear()
@@ -175,7 +175,7 @@ Partial Public Class FrmGen29
         DtsReportes.Clear()
         pnlGrafico.Visible = CBool(0)
         ChartEstadisticas.Series.Clear()
-        Dim dt As DataTable = iclsDevuelveDts.DevuelveDTS("nombre", "procesos", "", 0).Tables("dts")
+        Dim dt As DataTable = iclsDevuelveDts.DevuelveDTS("nombre", "procesos", "", 0).Tables(0)
         dgvProceso.Rows.Clear()
         For j As Integer = 0 To dt.Rows.Count - 1
             ' The first cell stays empty and serves as a color swatch. The second cell holds the

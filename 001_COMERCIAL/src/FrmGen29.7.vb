@@ -53,7 +53,7 @@ Partial Public Class FrmGen29
                                                     "where CIDDOCUM02=33 and M10.CTEXTOEX01<>'' and CFECHA between {^" & nudAnio2.Value & s & "01} and " _
                                                                       & "{^" & nudAnio2.Value & s & _
                                                                       Date.DaysInMonth(nudAnio2.Value, cmbMes2.SelectedIndex + 1) & "} group by CNOMBREP01,ccodigop01", _
-                                                    0).Tables("DatosDocumento")
+                                                    0).Tables(0)
         Else
             Dim dblEntregas As Double = iclsDevuelveDts.DevuelveValor("sum(CUNIDADES)", _
                                                                       "admMovimientos", _
@@ -69,7 +69,7 @@ Partial Public Class FrmGen29
                                                     "on M10.CIDUNIDAD=M26.CIDUNIDAD", _
                                                     "where CIDDOCUMENTODE=33 and M10.CTEXTOEXTRA1<>'' and CFECHA between '" & nudAnio2.Value & s & "01' and " _
                                                                       & "'" & nudAnio2.Value & s & _
-                                                                      Date.DaysInMonth(nudAnio2.Value, cmbMes2.SelectedIndex + 1) & "'  group by CNOMBREPRODUCTO,CCODIGOPRODUCTO").Tables("DatosDocumento")
+                                                                      Date.DaysInMonth(nudAnio2.Value, cmbMes2.SelectedIndex + 1) & "'  group by CNOMBREPRODUCTO,CCODIGOPRODUCTO").Tables(0)
         End If
     End Sub
     Private Sub entregas(ByRef dtGrafica As DataTable)
@@ -100,7 +100,7 @@ Partial Public Class FrmGen29
                                                     "on M10.CIDUNIDAD=M26.CIDUNIDAD", _
                                                     "where CIDDOCUMENTODE=32 and M10.CTEXTOEXTRA1<>'' and CFECHA between '" & nudAnio2.Value & s & "01' and " _
                                                                       & "'" & nudAnio2.Value & s & _
-                                                                      Date.DaysInMonth(nudAnio2.Value, cmbMes2.SelectedIndex + 1) & "'  group by CNOMBREPRODUCTO,CCODIGOPRODUCTO,M10.CTEXTOEXTRA1").Tables("DatosDocumento")
+                                                                      Date.DaysInMonth(nudAnio2.Value, cmbMes2.SelectedIndex + 1) & "'  group by CNOMBREPRODUCTO,CCODIGOPRODUCTO,M10.CTEXTOEXTRA1").Tables(0)
         End If
     End Sub
 

@@ -13,7 +13,7 @@ Partial Public Class FrmIng24
         Dim DtsAlmacen As DataTable
         ' The table name depends on sTipoSistema, so the same query works against either
         ' catalogue.
-        DtsAlmacen = ICLSDevuelveDts.DevuelveDTS("cidalmacen", IIf(sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), "where CIDALMACEN>0").Tables("Info")
+        DtsAlmacen = ICLSDevuelveDts.DevuelveDTS("cidalmacen", IIf(sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), "where CIDALMACEN>0").Tables(0)
         For i = 0 To DtsAlmacen.Rows.Count - 1
             sFiltroExist = sFiltroExist & DtsAlmacen.Rows(i).Item(0) & ","
         Next

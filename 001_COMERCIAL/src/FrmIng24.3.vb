@@ -7,7 +7,7 @@ Partial Public Class FrmIng24
         ' Only root rows (padre='0') are listed. Apostrophes in the product code are doubled so
         ' the value stays inside its SQL string literal.
         dtrowsEstructura = ICLSDevuelveDts.DevuelveDTS("cve_molde,EP.nombre,clave,PR.nombre,MO.id_molde", "estruc_producto EP inner join moldes MO  on EP.id_molde=MO.id_molde" _
-                                               & " inner join procesos PR on trim(EP.proceso)=trim(PR.clave) inner join admProductos PO on EP.idprodu01=PO.CIDPRODUCTO", "where CCODIGOPRODUCTO='" & Me.txtCodigoP.Text.Replace("'", "''") & "' and padre='0'").Tables("Table")
+                                               & " inner join procesos PR on trim(EP.proceso)=trim(PR.clave) inner join admProductos PO on EP.idprodu01=PO.CIDPRODUCTO", "where CCODIGOPRODUCTO='" & Me.txtCodigoP.Text.Replace("'", "''") & "' and padre='0'").Tables(0)
         Me.dgvEstructura.Rows.Clear()
         For i As Integer = 0 To dtrowsEstructura.Rows.Count - 1 Step 1
             ' The cells must follow the grid's column order: mould code, name, process code,
@@ -130,18 +130,18 @@ Partial Public Class FrmIng24
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtPadre = ICLSDevuelveDts.DevuelveDTS("EP.padre as padre, EP.codigo as codigo, EP.producto as producto, EP.idprodu01 as cidproducto, " _
                                                   & "M5.Ccodigop01 as ccodigoprod, M5.Cnombrep01 as cnombreprod, EP.Comp_mt as comp_mt, EP.Cantidad as cantidad, EP.Id_Molde as id_molde, EP.Rh as rh, " _
-                                                  & "comp_mt as comp_mt, EP.Proceso as proceso, EP.nombre as nombreproc", "ESTRUC_PRODUCTO as EP INNER JOIN Mgw10005 as M5 ON EP.idprodu01=M5.Cidprodu01", "WHERE idprodu01=" & idProdu & "  AND Padre='0' AND N_optimo=1 and id_molde=" & iIdMolde).Tables("Table")
+                                                  & "comp_mt as comp_mt, EP.Proceso as proceso, EP.nombre as nombreproc", "ESTRUC_PRODUCTO as EP INNER JOIN Mgw10005 as M5 ON EP.idprodu01=M5.Cidprodu01", "WHERE idprodu01=" & idProdu & "  AND Padre='0' AND N_optimo=1 and id_molde=" & iIdMolde).Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 dtPadre = ICLSDevuelveDts.DevuelveDTS("EP.padre as padre, EP.codigo as codigo, EP.producto as producto, EP.idprodu01 as cidproducto, " _
                                  & "M5.CCODIGOPRODUCTO as ccodigoprod, M5.CNOMBREPRODUCTO as cnombreprod, EP.Comp_mt as comp_mt, EP.Cantidad as cantidad, EP.Id_Molde as id_molde, EP.Rh as rh, " _
-                                 & "comp_mt as comp_mt, EP.Proceso as proceso, EP.nombre as nombreproc", "ESTRUC_PRODUCTO as EP INNER JOIN admProductos as M5 ON EP.idprodu01=M5.CIDPRODUCTO", "WHERE idprodu01=" & idProdu & "  AND Padre='0' AND N_optimo=1 and id_molde=" & iIdMolde).Tables("Table")
+                                 & "comp_mt as comp_mt, EP.Proceso as proceso, EP.nombre as nombreproc", "ESTRUC_PRODUCTO as EP INNER JOIN admProductos as M5 ON EP.idprodu01=M5.CIDPRODUCTO", "WHERE idprodu01=" & idProdu & "  AND Padre='0' AND N_optimo=1 and id_molde=" & iIdMolde).Tables(0)
 
             Else
                 ' Unlike the other two branches, this query does not filter by iIdMolde, so
                 ' optimal root rows for every mould are returned.
                 dtPadre = ICLSDevuelveDts.DevuelveDTS("EP.padre as padre, EP.codigo as codigo, EP.producto as producto, EP.idprodu01 as cidproducto, " _
                                   & "M5.ProductKey as ccodigoprod, M5.ProductName as cnombreprod, EP.Comp_mt as comp_mt, EP.Cantidad as cantidad, EP.Id_Molde as id_molde, EP.Rh as rh, " _
-                                  & "comp_mt as comp_mt, EP.Proceso as proceso, EP.nombre as nombreproc", "ESTRUC_PRODUCTO as EP INNER JOIN orgProduct as M5 ON EP.idprodu01=M5.ProductID", "WHERE idprodu01=" & idProdu & "  AND Padre='0' AND N_optimo=1").Tables("Table")
+                                  & "comp_mt as comp_mt, EP.Proceso as proceso, EP.nombre as nombreproc", "ESTRUC_PRODUCTO as EP INNER JOIN orgProduct as M5 ON EP.idprodu01=M5.ProductID", "WHERE idprodu01=" & idProdu & "  AND Padre='0' AND N_optimo=1").Tables(0)
 
             End If
 

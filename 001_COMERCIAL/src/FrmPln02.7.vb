@@ -52,11 +52,11 @@ Partial Public Class FrmPln02
             If sTipoSistema = "AdminPAQ" Then
                 dttMaquinasNomb = ICLSDevuelveDts.DevuelveDTS("DISTINC MA.CLAVE AS CLAVE_MAQ,ALLTRIM(MA.NOMBRE) AS NOMBRE_MAQ, MQ.L_ENSAMBLE, MQ.CICLO, MQ.FTRABAJO",
                                                             "MAQUINAS MA INNER JOIN MOLDES_MAQUINA MQ ON MQ.CVE_MAQ=MA.CLAVE",
-                                                            " WHERE  MQ.ACTIVA = .T. AND MQ.CVE_MOLDE=" & iMolde & " AND IDPRODU01=" & iProducto & "ORDER BY CLAVE ASC").Tables("DISTINC MA.CLAVE AS CLAVE_MAQ,ALLTRIM(MA.NOMBRE) AS NOMBRE_MAQ, MQ.L_ENSAMBLE, MQ.CICLO, MQ.FTRABAJO")
+                                                            " WHERE  MQ.ACTIVA = .T. AND MQ.CVE_MOLDE=" & iMolde & " AND IDPRODU01=" & iProducto & "ORDER BY CLAVE ASC").Tables(0)
             Else
                 dttMaquinasNomb = ICLSDevuelveDts.DevuelveDTS("distinct MA.CLAVE AS CLAVE_MAQ,MA.NOMBRE AS NOMBRE_MAQ, MQ.L_ENSAMBLE, MQ.CICLO, MQ.FTRABAJO",
                                                           "MAQUINAS MA INNER JOIN MOLDES_MAQUINA MQ ON MQ.CVE_MAQ=MA.CLAVE",
-                                                          " WHERE  MQ.ACTIVA = 1 AND MQ.CVE_MOLDE=" & iMolde & " AND IDPRODU01=" & iProducto & " and ma.estado <> 1 ORDER BY CLAVE ASC").Tables("distinct MA.CLAVE AS CLAVE_MAQ,MA.NOMBRE AS NOMBRE_MAQ, MQ.L_ENSAMBLE, MQ.CICLO, MQ.FTRABAJO")
+                                                          " WHERE  MQ.ACTIVA = 1 AND MQ.CVE_MOLDE=" & iMolde & " AND IDPRODU01=" & iProducto & " and ma.estado <> 1 ORDER BY CLAVE ASC").Tables(0)
             End If
 
             cboMaquina.DataSource = dttMaquinasNomb
@@ -90,7 +90,7 @@ Partial Public Class FrmPln02
             ' recuperamos Grupo de turno para mostrar el ciclos
             Dim ddtsG As DataTable
             ddtsG = ICLSDevuelveDts.DevuelveDTS("TT.NOMBREGRUP, TT.DIACOMPLET, TT.TURNODIARI, TT.DIAADI, TT.TURNOADI, TT.IDTURNO", "TBLTURNOS TT INNER JOIN GRUPOS GP ON TT.IDTURNO=GP.IDTURNO",
-                                                " WHERE GP.MAQUINA='" & sMaquina & "'").Tables("TT.NOMBREGRUP, TT.DIACOMPLET, TT.TURNODIARI, TT.DIAADI, TT.TURNOADI, TT.IDTURNO")
+                                                " WHERE GP.MAQUINA='" & sMaquina & "'").Tables(0)
             If ddtsG.Rows.Count >= 1 Then
                 ICLSLlenaControl.Mensaje(Mensajes, Mensaje, "")
                 For Each row In ddtsG.Rows

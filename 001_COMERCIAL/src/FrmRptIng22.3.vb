@@ -19,11 +19,11 @@ Partial Public Class FrmRptIng22
             ' use the same filter so both ends come from one list.
             dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("distinct p.CCODIGOP01 as Codigo, p.CNOMBREP01 as Descripcion, p.CIDPRODU01 as Identificador",
                                                       "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01",
-                                                      "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODU01 asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                      "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODU01 asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
         Else
             dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("distinct p.CCODIGOPRODUCTO as Codigo, p.CNOMBREPRODUCTO as Descripcion, p.CIDPRODUCTO as Identificador",
                                                       "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO",
-                                                      "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODUCTO asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                      "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODUCTO asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
         End If
 
         ' The pick is read from FrmGen002_Busquedas after BuscaF3 returns, and both values are
@@ -72,7 +72,7 @@ Partial Public Class FrmRptIng22
         ' used in the range check.
         dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("loteprod as Codigo, loteprod as Descripcion, max(Id) as Identificador",
                                                   "tblMovExt",
-                                                  "where loteprod is not null  group by loteprod order by loteprod asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                  "where loteprod is not null  group by loteprod order by loteprod asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
 
         ICLSConfiguraControl.BuscaF3(Me.txtLoteProdIni, OdbConnection.CONTROLESTIPOS.TEXTBOX, OdbConnection.CONTROLESDATOS.STRING, dtsBusqueda)
 
@@ -110,7 +110,7 @@ Partial Public Class FrmRptIng22
         dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("loteprod as Codigo, loteprod as Descripcion, max(Id) as Identificador",
                                                   "tblMovExt",
                                                   "where loteprod is not null  group by loteprod order by loteprod asc",
-                                                  OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                  OdbConnection.CONSULTAS.PRODUCT).Tables(0)
 
         ICLSConfiguraControl.BuscaF3(Me.txtLoteProdFin, OdbConnection.CONTROLESTIPOS.TEXTBOX,
                                      OdbConnection.CONTROLESDATOS.STRING, dtsBusqueda)
@@ -151,7 +151,7 @@ Partial Public Class FrmRptIng22
         ' For example, rows with Id 3 and 40 give 40.
         dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("lotecom as Codigo, lotecom as Descripcion, max(Id) as Identificador",
                                                   "tblMovExt",
-                                                  "where lotecom is not null  group by lotecom order by lotecom asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                  "where lotecom is not null  group by lotecom order by lotecom asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
 
         ICLSConfiguraControl.BuscaF3(Me.txtLoteComIni, OdbConnection.CONTROLESTIPOS.TEXTBOX, OdbConnection.CONTROLESDATOS.STRING, dtsBusqueda)
 
@@ -187,7 +187,7 @@ Partial Public Class FrmRptIng22
         dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("lotecom as Codigo, lotecom as Descripcion, max(Id) as Identificador",
                                                   "tblMovExt",
                                                   "where lotecom is not null  group by lotecom order by lotecom asc",
-                                                  OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                  OdbConnection.CONSULTAS.PRODUCT).Tables(0)
 
         ICLSConfiguraControl.BuscaF3(Me.txtLoteComFin, OdbConnection.CONTROLESTIPOS.TEXTBOX,
                                      OdbConnection.CONTROLESDATOS.STRING, dtsBusqueda)
@@ -227,11 +227,11 @@ Partial Public Class FrmRptIng22
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("distinct p.CCODIGOP01 as Codigo, p.CNOMBREP01 as Descripcion, p.CIDPRODU01 as Identificador",
                                                       "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01",
-                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
         Else
             dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("distinct p.CCODIGOPRODUCTO as Codigo, p.CNOMBREPRODUCTO as Descripcion, p.CIDPRODUCTO as Identificador",
                                                       "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO",
-                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
         End If
 
         ICLSConfiguraControl.BuscaF3(Me.txtMPIni, OdbConnection.CONTROLESTIPOS.TEXTBOX, OdbConnection.CONTROLESDATOS.STRING, dtsBusqueda)
@@ -271,11 +271,11 @@ Partial Public Class FrmRptIng22
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("distinct p.CCODIGOP01 as Codigo, p.CNOMBREP01 as Descripcion, p.CIDPRODU01 as Identificador",
                                                       "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01",
-                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
         Else
             dtsBusqueda = iCLSdevuelveDts.DevuelveDTS("distinct p.CCODIGOPRODUCTO as Codigo, p.CNOMBREPRODUCTO as Descripcion, p.CIDPRODUCTO as Identificador",
                                                       "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO",
-                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO asc", OdbConnection.CONSULTAS.PRODUCT).Tables("dtsBusqueda")
+                                                      "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO asc", OdbConnection.CONSULTAS.PRODUCT).Tables(0)
         End If
 
         ICLSConfiguraControl.BuscaF3(Me.txtMPFin, OdbConnection.CONTROLESTIPOS.TEXTBOX, OdbConnection.CONTROLESDATOS.STRING, dtsBusqueda)

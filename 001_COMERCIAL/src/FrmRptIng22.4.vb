@@ -15,11 +15,11 @@ Partial Public Class FrmRptIng22
                 ' For example, orden 12, folio "A" and tipodoc "OP" give "12A->OP", and adding
                 ' seriedoc "B" gives "12A->OP_B". LTRIM drops the padding that STR puts before the
                 ' number.
-                dtFolioInicial = iCLSdevuelveDts.DevuelveDTS("top 1 IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident asc", 1).Tables("DATOS")
-                dtFolioFinal = iCLSdevuelveDts.DevuelveDTS("top 1 IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident desc", 1).Tables("DATOS")
+                dtFolioInicial = iCLSdevuelveDts.DevuelveDTS("top 1 IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident asc", 1).Tables(0)
+                dtFolioFinal = iCLSdevuelveDts.DevuelveDTS("top 1 IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident desc", 1).Tables(0)
             Else
-                dtFolioInicial = iCLSdevuelveDts.DevuelveDTS("top 1 CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident asc", 1).Tables("DATOS")
-                dtFolioFinal = iCLSdevuelveDts.DevuelveDTS("top 1 CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident desc", 1).Tables("DATOS")
+                dtFolioInicial = iCLSdevuelveDts.DevuelveDTS("top 1 CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident asc", 1).Tables(0)
+                dtFolioFinal = iCLSdevuelveDts.DevuelveDTS("top 1 CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident", "planea_produccion pp", "WHERE pp.seccion=1 AND pp.padre='0' order by pp.ident desc", 1).Tables(0)
             End If
             ' The boxes change only when both ends are found. Otherwise they keep their current
             ' text.
@@ -49,11 +49,11 @@ Partial Public Class FrmRptIng22
             If (OdbConnection.sTipoSistema = "AdminPAQ") Then
                 ' The two systems differ only in product table and column names. Both join on
                 ' planea_produccion.idprodu01.
-                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODU01 asc", 5).Tables("DATOS")
-                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODU01 desc", 4).Tables("DATOS")
+                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODU01 asc", 5).Tables(0)
+                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODU01 desc", 4).Tables(0)
             Else
-                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODUCTO asc", 20).Tables("DATOS")
-                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODUCTO desc", 19).Tables("DATOS")
+                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODUCTO asc", 20).Tables(0)
+                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 1 and pp.padre='0' order by p.CIDPRODUCTO desc", 19).Tables(0)
             End If
             If dtProdIni.Rows.Count > 0 And dtProdFin.Rows.Count > 0 Then
                 txtProdPadreIni.Text = dtProdIni.Rows(0).Item(0).ToString
@@ -75,11 +75,11 @@ Partial Public Class FrmRptIng22
             Dim dtProdIni As New DataTable
             Dim dtProdFin As New DataTable
             If (OdbConnection.sTipoSistema = "AdminPAQ") Then
-                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 asc", 6).Tables("DATOS")
-                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 desc", 5).Tables("DATOS")
+                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 asc", 6).Tables(0)
+                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOP01, p.CIDPRODU01", "planea_produccion pp inner join mgw10005 p on pp.idprodu01 = p.CIDPRODU01", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODU01 desc", 5).Tables(0)
             Else
-                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO asc", 20).Tables("DATOS")
-                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO desc", 19).Tables("DATOS")
+                dtProdIni = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO asc", 20).Tables(0)
+                dtProdFin = iCLSdevuelveDts.DevuelveDTS("top 1 p.CCODIGOPRODUCTO, p.CIDPRODUCTO", "planea_produccion pp inner join admProductos p on pp.idprodu01 = p.CIDPRODUCTO", "where pp.seccion = 3 and pp.padre<>'0' order by p.CIDPRODUCTO desc", 19).Tables(0)
             End If
             If dtProdIni.Rows.Count > 0 And dtProdFin.Rows.Count > 0 Then
                 txtMPIni.Text = dtProdIni.Rows(0).Item(0).ToString

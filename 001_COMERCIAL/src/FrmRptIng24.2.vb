@@ -52,7 +52,7 @@ Partial Class FrmRptIng24
                                                     "ON seguimiento.estado = tblconceptostk.ident",
                                                      "WHERE transacciodocto.concep='OP' and seguimiento.estado < 21 " &
                                                      "order by transacciodocto.iddocto",
-                                                     ModoConexion.Visual).Tables("DATOS")
+                                                     ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
                              "DISTINCT CASE WHEN (transacciodocto.serie='' or transacciodocto.serie=NULL) THEN RTRIM(LTRIM(STR(transacciodocto.folio))) + '->' + RTRIM(LTRIM(transacciodocto.concep)) " &
@@ -65,7 +65,7 @@ Partial Class FrmRptIng24
                                                     "ON seguimiento.estado = tblconceptostk.ident",
                                                      "WHERE transacciodocto.concep='OP' and seguimiento.estado < 21 " &
                                                      "order by transacciodocto.iddocto",
-                                                     ModoConexion.Servidor).Tables("DATOS")
+                                                     ModoConexion.Servidor).Tables(0)
                 End If
             Else
 
@@ -79,7 +79,7 @@ Partial Class FrmRptIng24
                                                       "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident inner join MGW10010 m on p.cidmovim01 = m.CIDMOVIM01 inner join MGW10008 d on m.CIDDOCUM01 = d.CIDDOCUM01",
                                                      "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND d.CIDCONCE01 = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
-                                                      ModoConexion.Visual).Tables("DATOS")
+                                                      ModoConexion.Visual).Tables(0)
                     ' This query has no concept join, so all finished 'OP' rows with BACTIVA = 0
                     ' are returned.
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
@@ -88,7 +88,7 @@ Partial Class FrmRptIng24
                                                      "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                      " ON s.estado = c.ident",
                                                      "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND s.estado >= 21 and BACTIVA = 0 ORDER BY p.ident",
-                                                     ModoConexion.Visual).Tables("DATOS")
+                                                     ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioP = iCLSdevuelveDts.DevuelveDTS("" &
                                "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
@@ -96,7 +96,7 @@ Partial Class FrmRptIng24
                                                       "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident inner join admMovimientos m on p.cidmovim01 = m.CIDMOVIMIENTO inner join admDocumentos d on m.CIDDOCUMENTO = d.CIDDOCUMENTO",
                                                       "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " AND s.estado >= 21 AND p.BACTIVA = 0 ORDER BY p.orden",
-                                                      ModoConexion.Servidor).Tables("DATOS")
+                                                      ModoConexion.Servidor).Tables(0)
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
                               "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
                               "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) " &
@@ -104,7 +104,7 @@ Partial Class FrmRptIng24
                                                    "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident",
                                                    "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND s.estado >= 21 AND p.BACTIVA = 0" &
-                                                   " ORDER BY p.orden", ModoConexion.Visual).Tables("DATOS")
+                                                   " ORDER BY p.orden", ModoConexion.Visual).Tables(0)
                 End If
 
 
@@ -216,7 +216,7 @@ Partial Class FrmRptIng24
                                                                        "INNER JOIN tblconceptostk " &
                                                                        "ON seguimiento.estado = tblconceptostk.ident",
                                                                         "WHERE transacciodocto.concep='OP' and seguimiento.estado < 21 and transacciodocto.iddocto >= " & StrIdPrimero & " order by transacciodocto.iddocto",
-                                                                        ModoConexion.Visual).Tables("DATOS")
+                                                                        ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS(
                                 "" &
@@ -229,7 +229,7 @@ Partial Class FrmRptIng24
                                                                       "INNER JOIN tblconceptostk " &
                                                                       "ON seguimiento.estado = tblconceptostk.ident",
                                                                        "WHERE transacciodocto.concep='OP' and seguimiento.estado < 21 and transacciodocto.iddocto >= " & StrIdPrimero & " order by transacciodocto.iddocto",
-                                                                       ModoConexion.Servidor).Tables("DATOS")
+                                                                       ModoConexion.Servidor).Tables(0)
                 End If
 
 
@@ -243,14 +243,14 @@ Partial Class FrmRptIng24
                                                        "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident inner join MGW10010 m on p.cidmovim01 = m.CIDMOVIM01 inner join MGW10008 d on m.CIDDOCUM01 = d.CIDDOCUM01",
                                                        "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND p.ident >= " & StrIdPrimero & " AND d.CIDCONCE01 = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
-                                                        ModoConexion.Visual).Tables("DATOS")
+                                                        ModoConexion.Visual).Tables(0)
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
                                "DISTINCT IIF (p.seriedoc='', RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)), " &
                                "RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc))) as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                      "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                      " ON s.estado = c.ident",
                                                      "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND p.ident >= " & StrIdPrimero & " AND s.estado >= 21 ORDER BY p.ident",
-                                                     ModoConexion.Visual).Tables("DATOS")
+                                                     ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioP = iCLSdevuelveDts.DevuelveDTS("" &
                         "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
@@ -258,14 +258,14 @@ Partial Class FrmRptIng24
                                                      "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                      " ON s.estado = c.ident inner join admMovimientos m on p.cidmovim01 = m.CIDMOVIMIENTO inner join admDocumentos d on m.CIDDOCUMENTO = d.CIDDOCUMENTO",
                                                      "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND p.ident >= " & StrIdPrimero & " AND d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
-                                                     ModoConexion.Servidor).Tables("DATOS")
+                                                     ModoConexion.Servidor).Tables(0)
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
                         "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
                         "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                       "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident",
                                                       "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND p.ident >= " & StrIdPrimero & " AND s.estado >= 21  ORDER BY p.ident",
-                                                      ModoConexion.Visual).Tables("DATOS")
+                                                      ModoConexion.Visual).Tables(0)
                 End If
 
             End If

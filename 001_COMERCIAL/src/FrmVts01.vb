@@ -66,7 +66,7 @@ Partial Public Class FrmVts01
                 claveUser = IClsDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" + FrmPrincipal.Susuario, "S")
                 CreaConnection(rutaEmpresa, sTipoSistema)
 
-                CmbMotivo.DataSource = IClsDevuelveDts.DevuelveDTS("Ident,Descrip", "tblconceptostk", "WHERE clave = 'V' AND Ctipodoc = 40", TIpoConsulta.Consulta).Tables("tblconceptostk")
+                CmbMotivo.DataSource = IClsDevuelveDts.DevuelveDTS("Ident,Descrip", "tblconceptostk", "WHERE clave = 'V' AND Ctipodoc = 40", TIpoConsulta.Consulta).Tables(0)
                 IClsConfiguraControl.InicializaForm(Me, "Liberación de Pedido Ventas")
                 .BackColor = System.Drawing.SystemColors.Control
                 IClsLlenaControl.Mensaje(Me.LblInfo, Me.picMensajes, "Espere un momento... proceso activo", 2)

@@ -18,7 +18,7 @@ Partial Public Class FrmVts03
 
             DtS = ICLSDevuelveDts.DevuelveDTS("CANTIDAD, FECHANUE, OBSERVA, fechar, cantidadr, ident, FPEDIDO, IDMOV, NOMBREC, IDDOC, CODIGOC, FECHAANT, LOGACT, PRECIOANT, PRECIONVO, embarque", "LOG_ENTREGAS_PARCIALES", "WHERE FPEDIDO = " & Trim(dgvDetallesP.Item(dgvDetallesP.Columns("folioD").Index, i).Value) & " AND IDMOV = " & Trim(dgvDetallesP.Item(dgvDetallesP.Columns("CIDMOVIM01").Index, i).Value), 0)
 
-            dttDatosEntregasP = DtS.Tables("LOG_ENTREGAS_PARCIALES")
+            dttDatosEntregasP = DtS.Tables(0)
             datCargados = 1
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -51,11 +51,17 @@ Partial Public Class FRMPLN05
                     ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET movdestino=0 WHERE movdestino=@p0", Val(folioPedido))
             End Select
             'pedidos abiertos (seguimiento estado 20) con sus partidas
-            dttDatos = ICLSdevuelveDTS.DevuelveDTS("M8.cfolio folio, M8.cfecha fecha, M8.crazonso01 cliente, M5.CCODIGOP01 codigo, M5.CNOMBREP01 nombre, M10.cunidades unidades, M10.cidmovim01 MOVIMIENTO",
-                                                   "(MGW10010 M10 INNER JOIN MGW10005 M5 ON (M10.cidprodu01=M5.cidprodu01)) INNER JOIN (seguimiento SE INNER JOIN MGW10008 M8 ON (M8.cfolio=SE.cfolio AND SE.estado=20 AND M8.ciddocum02=2)) ON (M10.ciddocum01=M8.ciddocum01)",
-                                                   "ORDER BY M8.cfolio", TipoConexion.Local).Tables(0)
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                dttDatos = ICLSdevuelveDTS.DevuelveDTS("M8.cfolio folio, M8.cfecha fecha, M8.crazonso01 cliente, M5.CCODIGOP01 codigo, M5.CNOMBREP01 nombre, M10.cunidades unidades, M10.cidmovim01 MOVIMIENTO",
+                                                       "(MGW10010 M10 INNER JOIN MGW10005 M5 ON (M10.cidprodu01=M5.cidprodu01)) INNER JOIN (seguimiento SE INNER JOIN MGW10008 M8 ON (M8.cfolio=SE.cfolio AND SE.estado=20 AND M8.ciddocum02=2)) ON (M10.ciddocum01=M8.ciddocum01)",
+                                                       "ORDER BY M8.cfolio", TipoConexion.Local).Tables(0)
+            Else
+                dttDatos = ICLSdevuelveDTS.DevuelveDTS("M8.CFOLIO folio, M8.CFECHA fecha, M8.CRAZONSOCIAL cliente, M5.CCODIGOPRODUCTO codigo, M5.CNOMBREPRODUCTO nombre, M10.CUNIDADES unidades, M10.CIDMOVIMIENTO MOVIMIENTO",
+                                                       "(admMovimientos M10 INNER JOIN admProductos M5 ON (M10.CIDPRODUCTO=M5.CIDPRODUCTO)) INNER JOIN (seguimiento SE INNER JOIN admDocumentos M8 ON (M8.CFOLIO=SE.cfolio AND SE.estado=20 AND M8.CIDDOCUMENTODE=2)) ON (M10.CIDDOCUMENTO=M8.CIDDOCUMENTO)",
+                                                       "ORDER BY M8.CFOLIO", TipoConexion.Local).Tables(0)
+            End If
             'ordenes de produccion ya agrupadas (movdestino = orden agrupada)
-            dttBusqueda = ICLSdevuelveDTS.DevuelveDTS("movdestino Orden, folio Folio, ident Ident, codigo, cnombrep01, totalprod, proceso Proceso, padre Padre, fecha_cliente fechaEntrega",
+            dttBusqueda = ICLSdevuelveDTS.DevuelveDTS("movdestino Orden, folio Folio, ident Ident, codigo, cnombrep01, totalprod, proceso Proceso, padre Padre, cfechaex01 fechaEntrega",
                                                       "planea_produccion", "WHERE movdestino<>0", TipoConexion.Local).Tables(0)
             dttProductosAgrupados = ICLSdevuelveDTS.DevuelveDTS("DISTINCT movdestino orden", "planea_produccion", "WHERE movdestino<>0", TipoConexion.Local).Tables(0)
         Catch ex As Exception

@@ -18,7 +18,8 @@ Partial Public Class FrmPln06
 
             ' The lookup reads the first row before the row count is checked, so a code with no
             ' catalog match throws here and ends in the Catch, which clears the code cell.
-            sSoloPad = iClsDevuelveDts.DevuelveValor("codigo", "estruc_producto", "WHERE idprodu01=" & dts(0)(0).ToString.Trim & " AND padre='0'", "S")
+            ' Enmienda: el id del producto es la columna 4 de dts (la 0 es el código).
+            sSoloPad = iClsDevuelveDts.DevuelveValor("codigo", "estruc_producto", "WHERE idprodu01=" & dts(0)(4).ToString.Trim & " AND padre='0'", "S")
             ' The text "NULL" is taken as meaning no top-level structure row (padre='0') exists,
             ' and the row's code is cleared before any other cell is filled.
             If sSoloPad = "NULL" Then
@@ -48,7 +49,7 @@ Partial Public Class FrmPln06
                 ' A nonzero configuration value replaces the warehouse just set with the one on
                 ' the product's top-level structure row.
                 If iClsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=73 and ctipodoc=102", "I") Then
-                    DgvPedidos.Item(Calmacen.Index, rowActual).Value = iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "Ccodigoa01", "Ccodigoalmacen"), "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes") & " M3 on EP.IDALMACEN=M3.CIDALMACEN", "where idprodu01=" & dts(0)(0).ToString.Trim & " AND padre='0'", "S")
+                    DgvPedidos.Item(Calmacen.Index, rowActual).Value = iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "Ccodigoa01", "Ccodigoalmacen"), "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes") & " M3 on EP.IDALMACEN=M3.CIDALMACEN", "where idprodu01=" & dts(0)(4).ToString.Trim & " AND padre='0'", "S")
                 End If
                 ' Only a control value of 3 opens the characteristics capture. Every system other
                 ' than AdminPAQ uses the admProductos column and table names, including the third

@@ -130,7 +130,8 @@ Partial Public Class FrmPln06
                 ' A single row whose concept is "0" counts as an empty placeholder, so there is
                 ' nothing to save.
                 If DgvPedidos.RowCount = 1 Then
-                    If DgvPedidos.Item("ccodconceptoD01", 0).Value = "0" Then
+                    ' Enmienda: la columna del código es Ccodigo (ccodconceptoD01 no existe en DgvPedidos).
+                    If DgvPedidos.Item("Ccodigo", 0).Value & "" = "" Then
                         ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No existe movimientos para guardar!!!", 0)
                         picMensajes.Focus()
                         Exit Sub
@@ -139,7 +140,8 @@ Partial Public Class FrmPln06
                 ' Every row needs a real warehouse. The first "(Ninguno)" stops the save before
                 ' guardar runs.
                 For i As Integer = 0 To DgvPedidos.RowCount - 1
-                    If DgvPedidos.Item("cCodigoAlmacen", i).Value = "(Ninguno)" Then
+                    ' Enmienda: la columna del almacén es Calmacen (cCodigoAlmacen no existe en DgvPedidos).
+                    If DgvPedidos.Item("Calmacen", i).Value = "(Ninguno)" Then
                         MessageBox.Show("No se puede guardar la orden de producción, seleccione almacén")
                         Exit Sub
                     End If

@@ -21,10 +21,11 @@ Partial Public Class FrmPln06
     ''' The fields from here down are Private but shared by every part of this partial class, so any
     ''' part can read or change them.
     ''' </summary>
-    Private IClsConfiguraControl As CLSConfiguraControl
-    Private ICLSLlenaControl As CLSLlenaControl
-    Private iClsDevuelveDts As CLSdevuelveDts
-    Private iClsManttoTablas As ClsManttoTablas
+    ' Enmienda: los ayudantes y las listas se crean con la forma (nadie más los asigna; sin New, Load y Nuevo fallan).
+    Private IClsConfiguraControl As New CLSConfiguraControl
+    Private ICLSLlenaControl As New CLSLlenaControl
+    Private iClsDevuelveDts As New CLSdevuelveDts
+    Private iClsManttoTablas As New ClsManttoTablas
     ''' <summary>
     ''' columna, idPedido, renglon and ultimaCol start at 0 until assigned, so a zero can mean
     ''' either "not set yet" or a real index or key of 0.
@@ -57,6 +58,6 @@ Partial Public Class FrmPln06
     ''' any row or item is read or added; otherwise a NullReferenceException is thrown.
     ''' </summary>
     Private tablaTurnos As DataTable
-    Private lstFormulas As List(Of String)
-    Private lstFrmDocto As List(Of String)
+    Private lstFormulas As New List(Of String)
+    Private lstFrmDocto As New List(Of String)
 End Class

@@ -20,6 +20,7 @@ Partial Public Class FrmTes01
             Dim dtDatos As DataTable
             ' Totals are reset first so an order with no joined rows still shows zeros.
             ' TxtTotal.Text is read back as a number for the balance below.
+            ' Enmienda: FormatNumber toma TriState (Verdadero = -1); el 1 que se le daba lo rechaza ("Procedure call or argument is not valid")
             TxtNeto.Text = "0.0"
             TxtImpuesto.Text = "0.0"
             TxtTotal.Text = "0.0"
@@ -40,9 +41,9 @@ Partial Public Class FrmTes01
                     TxtNombre.Text = Ped.pedido("Crazonso01").ToString
                     TxtRfc.Text = Ped.pedido("crfc").ToString
                     TxtFechaVen.Text = Date.Parse(Ped.pedido("Cfechave01").ToString())
-                    TxtNeto.Text = FormatNumber(Ped.pedido("Cneto").ToString(), decPrecio, 1, 0, 0)
-                    TxtImpuesto.Text = FormatNumber(Ped.pedido("Cimpuesto1").ToString(), decPrecio, 1, 0, 0)
-                    TxtTotal.Text = FormatNumber(Ped.pedido("ctotal").ToString(), decPrecio, 1, 0, 0)
+                    TxtNeto.Text = FormatNumber(Ped.pedido("Cneto").ToString(), decPrecio, TriState.True, 0, 0)
+                    TxtImpuesto.Text = FormatNumber(Ped.pedido("Cimpuesto1").ToString(), decPrecio, TriState.True, 0, 0)
+                    TxtTotal.Text = FormatNumber(Ped.pedido("ctotal").ToString(), decPrecio, TriState.True, 0, 0)
                     idDetalle = Ped.pedido("CIDDOCUM01").ToString()
 
                     ' Both queries list their columns in the same order, so the Item(0..7) indexes
@@ -95,12 +96,14 @@ Partial Public Class FrmTes01
                 DgvPedidos.Rows.Add()
                 DgvPedidos.Rows(IntConPartidas).Cells(0).Value = Trim(Ped.producto("Ccodigop01").ToString())
                 DgvPedidos.Rows(IntConPartidas).Cells(2).Value = Trim(Ped.producto("Cnombrep01").ToString())
-                DgvPedidos.Rows(IntConPartidas).Cells(3).Value = FormatNumber(Ped.pedido("Cunidades").ToString(), decCantidad, 1, 0, 0)
-                DgvPedidos.Rows(IntConPartidas).Cells(4).Value = FormatNumber(Ped.pedido("Cprecio").ToString(), decPrecio, 1, 0, 0)
-                DgvPedidos.Rows(IntConPartidas).Cells(5).Value = FormatNumber(Ped.pedido("Cpreciou1").ToString(), decPrecio, 1, 0, 0)
-                DgvPedidos.Rows(IntConPartidas).Cells(6).Value = FormatNumber(Ped.pedido("ctotal").ToString(), decPrecio, 1, 0, 0)
+                DgvPedidos.Rows(IntConPartidas).Cells(3).Value = FormatNumber(Ped.pedido("Cunidades").ToString(), decCantidad, TriState.True, 0, 0)
+                DgvPedidos.Rows(IntConPartidas).Cells(4).Value = FormatNumber(Ped.pedido("Cprecio").ToString(), decPrecio, TriState.True, 0, 0)
+                ' Enmienda: ninguna rama selecciona "Cpreciou1"; el neto de la partida es el segundo CNETO (M10), que el llenado nombra CNETO1
+                DgvPedidos.Rows(IntConPartidas).Cells(5).Value = FormatNumber(Ped.pedido("CNETO1").ToString(), decPrecio, TriState.True, 0, 0)
+                DgvPedidos.Rows(IntConPartidas).Cells(6).Value = FormatNumber(Ped.pedido("ctotal").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(7).Value = Ped.pedido("Cretenci01").ToString()
-                DgvPedidos.Rows(IntConPartidas).Cells(8).Value = FormatNumber(Ped.pedido("CEXISTENCIA").ToString(), decPrecio, 1, 0, 0)
+                ' Enmienda: ninguna rama selecciona "CEXISTENCIA" y la línea siguiente escribe la misma celda
+                'DgvPedidos.Rows(IntConPartidas).Cells(8).Value = FormatNumber(Ped.pedido("CEXISTENCIA").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(8).Value = Trim(Ped.pedido("Cimporte01").ToString())
                 DgvPedidos.Rows(IntConPartidas).Cells(9).Value = Mid(Ped.pedido("Cfechaex01").ToString(), 1, 10)
                 DgvPedidos.Rows(IntConPartidas).Cells(10).Value = Trim(Ped.pedido("Cobserva01").ToString())
@@ -185,8 +188,9 @@ Partial Public Class FrmTes01
             End If
 
             'SALDO A FAVOR
-            Label16.Text = FormatCurrency(LiCreClie, 2, 2, 2, 2)
-            Label17.Text = FormatCurrency(saldoCliFin, 2, 2, 2, 2)
+            ' Enmienda: el 2 no es un TriState (Predeterminado = -2) y FormatCurrency lo rechaza
+            Label16.Text = FormatCurrency(LiCreClie, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            Label17.Text = FormatCurrency(saldoCliFin, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 
             IClsLlenaControl.Mensaje(LblInfo, PictureBox2, "", 9)
             ' Runs after the busy message is cleared, so this warning stays visible when no line

@@ -50,6 +50,8 @@ Partial Public Class FrmTes01
         Pon(Panel3, Label21, 185, 5, 40, "Serie") : Pon(Panel3, Txtserie, 230, 2, 60) : Pon(Panel3, Panel4, 230, 23, 60)
         Pon(Panel3, Label2, 300, 5, 75, "Vencimiento") : Pon(Panel3, TxtFechaVen, 380, 2, 90) : Pon(Panel3, Panel7, 380, 23, 90)
         Pon(Panel3, Label19, 480, 5, 40, "Tipo") : Pon(Panel3, CmbTipoDoc, 525, 2, 240)
+        'el motivo se llena con "Ident,Descrip" (Load) y se lee por Text y SelectedValue (Autorizar)
+        CmbTipoDoc.DisplayMember = "Descrip" : CmbTipoDoc.ValueMember = "Ident"
         Pon(Panel3, Label22, 0, 30, 60, "Concepto") : Pon(Panel3, txtCodCon, 65, 28, 70) : Pon(Panel3, Panel13, 65, 49, 70) : Pon(Panel3, btnConcep, 140, 27, 35, "F3")
         Pon(Panel3, txtDesCon, 185, 28, 285) : Pon(Panel3, Panel2, 185, 49, 285) : Pon(Panel3, Label20, 480, 30, 285, "")
 

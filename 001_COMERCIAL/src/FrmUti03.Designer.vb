@@ -514,9 +514,10 @@ Partial Class FrmUti03
         Me.Panel25.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel25.Controls.Add(Me.Label33)
         Me.Panel25.Controls.Add(Me.ToolStrip3)
-        Me.Panel25.Location = New System.Drawing.Point(-662831, -21)
+        ' Enmienda: la barra de título medía 500915 px y quedaba fuera de la forma; GDI+ no la puede pintar
+        Me.Panel25.Location = New System.Drawing.Point(0, 0)
         Me.Panel25.Name = "Panel25"
-        Me.Panel25.Size = New System.Drawing.Size(500915, 24)
+        Me.Panel25.Size = New System.Drawing.Size(819, 24)
         Me.Panel25.TabIndex = 25
         '
         'Label33
@@ -541,7 +542,7 @@ Partial Class FrmUti03
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Padding = New System.Windows.Forms.Padding(0, 0, 2, 0)
         Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
-        Me.ToolStrip3.Size = New System.Drawing.Size(498852, 23)
+        Me.ToolStrip3.Size = New System.Drawing.Size(817, 23)
         Me.ToolStrip3.TabIndex = 2
         Me.ToolStrip3.Text = "ToolStrip3"
         '

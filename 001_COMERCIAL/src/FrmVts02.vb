@@ -67,9 +67,10 @@ Public Class FrmVts02
             ' The SelectedCells indices are positional and are also used in
             ' BackgroundWorker2_DoWork and in the confirmation prompt. Adding, removing or
             ' reordering grid columns changes which value each index reads.
-            Dim p_folio As Integer = CType(dgvCerrarPedido.SelectedCells.Item(4).Value, Integer)
-            Dim p_tipodoc As String = dgvCerrarPedido.SelectedCells.Item(2).Value.ToString
-            Dim p_serie As String = dgvCerrarPedido.SelectedCells.Item(1).Value.ToString
+            ' Enmienda: las celdas se leen por nombre; el orden de SelectedCells (al revés en .NET, al derecho en Mono) no es el de las columnas
+            Dim p_folio As Integer = CType(dgvCerrarPedido.CurrentRow.Cells("cfolio").Value, Integer)
+            Dim p_tipodoc As String = dgvCerrarPedido.CurrentRow.Cells("tipodoc").Value.ToString
+            Dim p_serie As String = dgvCerrarPedido.CurrentRow.Cells("serie").Value.ToString
             Dim ejecutar As Short = 0
             Dim fechaAct As New Date
             fechaAct = ICLSLlenaControl.FechaServer.Date
@@ -164,7 +165,7 @@ Public Class FrmVts02
 
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 2)
             sMotivo = Trim(cmbMotivoC.GetItemText(cmbMotivoC.SelectedItem))
-            If MsgBox("Desea cerrar el folio " & dgvCerrarPedido.SelectedCells.Item(6).Value & " por el motivo: '" & sMotivo & "'", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+            If MsgBox("Desea cerrar el folio " & dgvCerrarPedido.CurrentRow.Cells("cfolioProd").Value & " por el motivo: '" & sMotivo & "'", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 If mskAcceso.Text <> "" Then
                     ' AutorizaProceso returns 0 when allowed, 1 when the user lacks privileges and
                     ' 2 for a wrong password. Only 0 continues.
@@ -238,14 +239,14 @@ Public Class FrmVts02
             ' order are loaded. CerrarPedido checks and updates exactly these rows.
             dtPartidas = ICLSDevuelveDts.DevuelveDTS("ident, orden, folio, ffinal, cancel_vir, salida_act, reservado",
                                                  "planea_produccion PP INNER JOIN mgw10010 M10 ON PP.cidmovim01 = M10.cidmovim01",
-                                                 "WHERE M10.ciddocum01 = " & dgvCerrarPedido.SelectedCells.Item(0).Value &
-                                                 " AND PP.orden = " & dgvCerrarPedido.SelectedCells.Item(4).Value & " AND PP.seccion <= 2",
+                                                 "WHERE M10.ciddocum01 = " & dgvCerrarPedido.CurrentRow.Cells("ciddocum01").Value &
+                                                 " AND PP.orden = " & dgvCerrarPedido.CurrentRow.Cells("cfolio").Value & " AND PP.seccion <= 2",
                                                  0).Tables(0)
         Else
             dtPartidas = ICLSDevuelveDts.DevuelveDTS("ident,orden,folio,ffinal,cancel_vir,salida_act,reservado",
                                                  "planea_produccion PP INNER JOIN admMovimientos M10 ON PP.cidmovim01 = M10.CIDMOVIMIENTO",
-                                                 "WHERE M10.CIDDOCUMENTO = " & dgvCerrarPedido.SelectedCells.Item(0).Value &
-                                                 " AND PP.orden = " & dgvCerrarPedido.SelectedCells.Item(4).Value & " AND PP.seccion <= 2",
+                                                 "WHERE M10.CIDDOCUMENTO = " & dgvCerrarPedido.CurrentRow.Cells("ciddocum01").Value &
+                                                 " AND PP.orden = " & dgvCerrarPedido.CurrentRow.Cells("cfolio").Value & " AND PP.seccion <= 2",
                                                  0).Tables(0)
         End If
 

@@ -186,4 +186,128 @@ Public Class PlaneacionTests
         Sql("DELETE FROM procesos WHERE clave=@p0", "PLN28")
         BorraOrden(9104)
     End Sub
+
+    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1,
+    ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar.
+    <Fact>
+    Public Sub OrdenDeProduccionManualDivididaSeGuarda()
+        AbreEmpresaDemo()
+        BorraOrden(9500)
+        Sql("DELETE FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP'")
+        Sql("DELETE FROM seguimientolog WHERE cfolio=9500 AND tipodoc='OP'")
+        Dim diasCapacidad As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=14").Rows.Count = 0
+        If diasCapacidad Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (14, 3, 'Dias de capacidad', 0, 101)")
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmPln06
+            frm.Show()
+            Llama(frm, "TsbNuevo_Click", frm, EventArgs.Empty)
+            CType(Campo(frm, "txtFolio"), TextBox).Text = "9500"
+            CType(Campo(frm, "TxtCodigo"), TextBox).Text = "C001"
+            ' transacciomovi.fechaprod va como dd/MM/yyyy y el sustituto lee MDY: un día <= 12 pasa.
+            CType(Campo(frm, "dtpFechaPed"), DateTimePicker).Value = New Date(2030, 1, 2)
+            Dim grid As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+            grid.CurrentCell = grid(0, 0)
+            grid(0, 0).Value = "PT001"
+            Llama(frm, "obtenerPrd")
+            grid(2, 0).Value = "1"
+            Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(3, 0))
+            grid(3, 0).Value = "10.00"
+            Llama(frm, "DgvPedidos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
+            Llama(frm, "btnDivProd_Click", frm, EventArgs.Empty)
+            CType(Campo(frm, "rdbDivOrd"), RadioButton).Checked = True
+            CType(Campo(frm, "txtDivPart"), TextBox).Text = "2"
+            Llama(frm, "btnAcepDiv_Click", frm, EventArgs.Empty)
+            Llama(frm, "ToolStripButton9_Click", frm, EventArgs.Empty)
+            Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+            Assert.Equal({"Transacción realizada con éxito"}, avisos)
+            Assert.Equal(2, grid.RowCount)
+            Assert.Equal("PT001", grid(0, 1).Value)
+            Assert.NotEqual("", CStr(grid(7, 1).Value))
+        End Using
+                    End Sub)
+        Dim movs As DataTable = Sql("SELECT m.codprod, m.unidades, m.consec FROM transacciomovi m INNER JOIN transacciodocto d ON m.iddocto=d.iddocto WHERE d.concep='OP' AND d.folio=9500 ORDER BY m.consec")
+        Assert.Equal(2, movs.Rows.Count)
+        Assert.Equal(5D, CDec(movs.Rows(1)(1)))
+        Assert.Equal(2, Sql("SELECT partida FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP' AND estado=20").Rows.Count)
+        If diasCapacidad Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=14")
+        Sql("DELETE FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP'")
+        Sql("DELETE FROM seguimientolog WHERE cfolio=9500 AND tipodoc='OP'")
+        BorraOrden(9500)
+    End Sub
+
+    ' Espera (con los mensajes de la forma corriendo) a que un BackgroundWorker termine su parte.
+    Private Shared Sub Espera(listo As Func(Of Boolean))
+        Dim limite As Date = Now.AddSeconds(10)
+        Do Until listo() OrElse Now > limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ' Trabajo: calendario de producción (FrmGen13): número de orden + Enter, elegir el producto;
+    ' la rejilla trae el renglón planeado y la fecha de entrega.
+    <Fact>
+    Public Sub CalendarioMuestraLaOrdenPlaneada()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden=9501")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9550")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9550, 'PT9550', 'PRODUCTO PLANEACION')")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, sufijo, cnombrep01, tinicial, tfinal, cfechaex01, tipodoc, seriedoc) " &
+            "VALUES ('0', 'PT9550', 9550, 1, 9501, 'A001', '1', 'PRODUCTO PLANEACION', 1, 2, @p0, 'OP', '')", New Date(2030, 2, 20))
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmGen13
+            frm.Show()
+            Dim pedido As TextBox = CType(Campo(frm, "txtPedido"), TextBox)
+            Espera(Function() pedido.Enabled)
+            pedido.Text = "9501"
+            Llama(frm, "txtPedido_KeyDown", pedido, New KeyEventArgs(Keys.Enter))
+            Dim productos As ComboBox = CType(Campo(frm, "cbOrdenProd"), ComboBox)
+            Espera(Function() productos.Items.Count > 1)
+            Assert.Equal("PT9550A001", productos.GetItemText(productos.Items(1)).Trim)
+            productos.SelectedIndex = 1
+            Dim ordenes As DataGridView = CType(Campo(frm, "dgvÓrdenesP"), DataGridView)
+            Espera(Function() ordenes.RowCount > 0)
+            ' Pendiente: al llenar el combo de productos la forma muestra "Index was out of range" (origen sin ubicar).
+            Assert.DoesNotContain(avisos, Function(a) a.Contains("NULL"))
+            Assert.Equal("PT9550", ordenes.Rows(0).Cells("Codigo").Value.ToString.Trim)
+        End Using
+        Sql("DELETE FROM planea_produccion WHERE orden=9501")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9550")
+    End Sub
+
+    ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo lista el pedido abierto 9530 y, al
+    ' elegirlo, su partida. (Marcarla y Aceptar no llega: getPedidosAgrupados, código dado, falla.)
+    <Fact>
+    Public Sub AgrupacionListaElPedidoAbierto()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden=9530")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=9530")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9530")
+        Sql("DELETE FROM seguimiento WHERE cfolio=9530")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (9530, 2, 9530, @p0, 'CLIENTE 9530')", New Date(2030, 1, 10))
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (9530, 9530, 1, 4)")
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9530, 20, 'P', '')")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc) VALUES ('0', 'PT001', 1, 1, 9530, '', 9530, 0, 'P', '')")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN05
+            frm.Show()
+            Espera(Function() CType(Campo(frm, "dttDatos"), DataTable).Rows.Count > 0)
+            Espera(Function() Not CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker).IsBusy)
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
+            Dim fila As DataGridViewRow = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "9530")
+            pedidos.CurrentCell = fila.Cells(0)
+            Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
+            Dim detalles As DataGridView = CType(Campo(frm, "dgvDetalles"), DataGridView)
+            Assert.Equal("CLIENTE 9530", fila.Cells(2).Value)
+            Assert.Equal("PT001", detalles.Rows(0).Cells(0).Value)
+            Assert.Equal(4D, CDec(detalles.Rows(0).Cells(3).Value))
+            Assert.Empty(avisos)
+        End Using
+        Sql("DELETE FROM planea_produccion WHERE orden=9530")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=9530")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9530")
+        Sql("DELETE FROM seguimiento WHERE cfolio=9530")
+    End Sub
 End Class

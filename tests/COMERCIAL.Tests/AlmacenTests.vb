@@ -111,4 +111,74 @@ Public Class AlmacenTests
         Dim dt = Sql("SELECT codigo, CAST(bautor AS int) FROM planea_produccion WHERE orden = @p0 ORDER BY ident", 9401)
         Assert.Equal({"PT001|0", "MP001|1", "MP002|0"}, dt.Rows.Cast(Of DataRow).Select(Function(f) f(0).ToString.Trim & "|" & f(1).ToString).ToArray)
     End Sub
+
+    ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y una materia prima que
+    ' tiene sustituto en cat_sustitutos; su clave lleva el tipo de documento de la orden (OP).
+    Private Shared Sub SiembraOrdenSustitucion(orden As Integer)
+        BorraOrdenSustitucion(orden)
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, "PRODUCTO TERMINADO UNO"}, New Object() {"PT001", "MP001", 2, 3, "MATERIA PRIMA UNO"}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cnombrep01, cantidad, reservado, salida_act, bcierrecos) " &
+                "VALUES (@p0, 'OP01-000000001', 'OP', '', @p1, @p2, @p3, @p3, @p4, 1, @p5, 5, 0, 0, 0)", orden, renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
+        Next
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden)
+        Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 2, 3, 1)")
+    End Sub
+
+    Private Shared Sub BorraOrdenSustitucion(orden As Integer)
+        Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='OP'", orden)
+        Sql("DELETE FROM cat_sustitutos WHERE cidprodu01=1 AND cidprodu02=2 AND cidprodu03=3")
+    End Sub
+
+    ' Trabajo: FrmAmp02 Sustituir. La orden se carga por su clave, la materia prima de la orden
+    ' muestra su sustituto y al sustituir planea_produccion queda con el producto nuevo.
+    <Fact>
+    Public Sub SustitucionDeMateriaPrimaCambiaElProductoDeLaOrden()
+        AbreEmpresaDemo()
+        SiembraOrdenSustitucion(9402)
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp02
+            frm.Show()
+            frm.txtCProduccion.Text = "9402OP01-000000001->OP"
+            Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+            Assert.Empty(avisos)
+            Assert.Equal("MP001", frm.dgvMP.Rows(0).Cells("codigoMP").Value)
+            Dim sustituto As DataGridViewRow = frm.dgvMPS.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("codigoMPS").Value) = "MP002")
+            frm.dgvMPS.CurrentCell = sustituto.Cells("codigoMPS")
+            frm.tstSustituir.PerformClick()
+            Dim limite As Date = Now.AddSeconds(20)
+            While (frm.BackgroundWorker2.IsBusy OrElse frm.lblMensajes.Text.StartsWith("Espere")) AndAlso Now < limite
+                Application.DoEvents()
+            End While
+            Assert.Empty(avisos)
+            ' RunWorkerCompleted vuelve a cargar la materia prima de la orden.
+            Assert.Equal("MP002", frm.dgvMP.Rows(0).Cells("codigoMP").Value)
+        End Using
+        Dim dt = Sql("SELECT idprodu01, cnombrep01 FROM planea_produccion WHERE orden=@p0 AND seccion=3", 9402)
+        Assert.Equal(3D, CDec(dt.Rows(0)(0)))
+        Assert.Equal("MATERIA PRIMA DOS", dt.Rows(0)(1).ToString.Trim)
+        BorraOrdenSustitucion(9402)
+    End Sub
+
+    ' Trabajo: FrmGen03 consulta de lotes. Sin filtro de almacenes del usuario la consulta toma todos
+    ' los almacenes de la empresa (antes armaba "where " vacío) y llena la rejilla y los totales.
+    <Fact>
+    Public Sub ConsultaDeLotesTomaTodosLosAlmacenes()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmGen03
+            frm.Show()
+            frm.txtCodigoP.Text = "MP001"
+            Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
+            Assert.Equal("MATERIA PRIMA UNO", frm.txtNombreP.Text.Trim)
+            Dim limite As Date = Now.AddSeconds(20)
+            While (frm.BackgroundWorker1.IsBusy OrElse Not frm.ControlBox) AndAlso Now < limite
+                Application.DoEvents()
+            End While
+            Assert.Empty(avisos)
+            Assert.NotNull(frm.GrdLotesP.DataSource)
+            Assert.Equal(".000", frm.txtELote.Text)
+        End Using
+    End Sub
 End Class

@@ -178,4 +178,180 @@ Public Class IngenieriaTests
         Assert.Equal(proceso.ToString.Trim, dt.Rows(0)("proceso").ToString.Trim)
     End Sub
 
+    ' Producto del anfitrión (admProductos) con las claves 9600-9699 de estas pruebas.
+    Private Shared Sub SiembraProducto(id As Integer, codigo As String, nombre As String, Optional unidad As Integer = 1)
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = @p0", id)
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CSTATUSPRODUCTO, CTIPOPRODUCTO, CIDUNIDADBASE, CCONTROLEXISTENCIA) VALUES (@p0, @p1, @p2, 1, 1, @p3, 1)", id, codigo, nombre, unidad)
+    End Sub
+
+    ' Borra lo sembrado por estas pruebas (claves 9600-9699).
+    Private Shared Sub BorraSiembra()
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 BETWEEN 9600 AND 9699")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO BETWEEN 9600 AND 9699")
+        Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9601")
+        Sql("DELETE FROM procesos WHERE clave = @p0", "P96")
+        Sql("DELETE FROM grupos WHERE maquina = @p0", "MAQ-9601")
+        Sql("DELETE FROM maquinas WHERE clave = @p0", "MAQ-9601")
+    End Sub
+
+    ' Contesta "Sí" al aviso modal que pregunte; los demás los cierra y guarda su texto.
+    Private Shared Function ContestaSi(avisos As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If Not f.GetType().Name.Contains("MessageBox") Then Continue For
+                                   Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
+                                   Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                   avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                   If si Is Nothing Then f.Close() Else si.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub CicloNuevoGuardaPiezasPorHoraDelProductoOperacionYCentro()
+        AbreEmpresaDemo()
+        SiembraProducto(9601, "PT9601", "PRODUCTO CICLO")
+        Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9601")
+        Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, codigo_m, estado, proceso) VALUES ('OP9601', 'OPERACION CICLO', 2, 'OP9601', 1, 'P96')")
+        Dim molde As Integer = CInt(Sql("SELECT id_molde FROM moldes WHERE codigo_m = @p0", "OP9601").Rows(0)(0))
+        Sql("DELETE FROM procesos WHERE clave = @p0", "P96")
+        Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P96', 'PROCESO 96', 3600, 0, 0, 0, 0, 0, 0, 1)")
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 = @p0", 9601)
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('0', 'PT9601', 'PRODUCTO CICLO', 9601, @p0, 'OPERACION CICLO', 1, '1', 1, 'P96')", molde)
+        Sql("DELETE FROM maquinas WHERE clave = @p0", "MAQ-9601")
+        Sql("INSERT INTO maquinas (clave, nombre, estado, consumo_kw, precio_kw, linea) VALUES ('MAQ-9601', 'PRENSA CICLO', 0, 0, 0, 0)")
+        Sql("DELETE FROM grupos WHERE maquina = @p0", "MAQ-9601")
+        Sql("INSERT INTO grupos (idturno, proceso, maquina) VALUES (1, 'P96', 'MAQ-9601')")
+        Sql("DELETE FROM moldes_maquina WHERE idprodu01 = @p0", 9601)
+        Dim frm As New FrmIng05
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            Llama(frm, "FRMING05_Load", frm, EventArgs.Empty)
+            Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+            Escribe(frm, "txtCProducto", "PT9601")
+            Llama(frm, "txtCProducto_LostFocus", frm, EventArgs.Empty)
+            Escribe(frm, "txtCMolde", "OP9601")
+            Llama(frm, "txtCMolde_LostFocus", frm, EventArgs.Empty)
+            Escribe(frm, "txtCMaquina", "MAQ-9601")
+            Llama(frm, "txtCMaquina_LostFocus", frm, EventArgs.Empty)
+            Escribe(frm, "txtCiclo", "120")
+            Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+        End Using
+        frm.Hide()
+        Dim mensaje As String = CType(Campo(frm, "lblMensajes"), Label).Text
+        Dim dt As DataTable = Sql("SELECT cve_molde, cve_maq, nivel_maq, ciclo, p_hora FROM moldes_maquina WHERE idprodu01 = @p0", 9601)
+        Sql("DELETE FROM moldes_maquina WHERE idprodu01 = @p0", 9601)
+        Assert.True(avisos.Count = 0 AndAlso dt.Rows.Count = 1, mensaje & " | " & String.Join(" | ", avisos))
+        ' 3600 s de eficiencia / 120 s de ciclo * 2 cavidades = 60 piezas por hora; única máquina: nivel 1.
+        Assert.Equal(molde, CInt(dt.Rows(0)("cve_molde")))
+        Assert.Equal(60D, CDec(dt.Rows(0)("p_hora")))
+        Assert.Equal(120D, CDec(dt.Rows(0)("ciclo")))
+        Assert.Equal(1, CInt(dt.Rows(0)("nivel_maq")))
+        BorraSiembra()
+    End Sub
+
+    <Fact>
+    Public Sub FactorDeConversionSeGuardaConSusUnidadesYSeElimina()
+        AbreEmpresaDemo()
+        SiembraProducto(9602, "MP9602", "MATERIA FACTOR", 1)
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 = @p0", 9602)
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('PT9601', 'MP9602', 'MATERIA FACTOR', 9602, 0, 'MATERIA FACTOR', 3, '2', 1, 'P96')")
+        Sql("DELETE FROM unidad_conversion WHERE cidprodu01 = @p0", 9602)
+        Dim frm As New FrmIng08
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            Llama(frm, "FRMING08_Load", frm, EventArgs.Empty)
+            Dim productos As DataGridView = CType(Campo(frm, "dgvProductos"), DataGridView)
+            productos.CurrentCell = productos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codigop").Value.ToString.Trim = "MP9602").Cells("codigop")
+            Escribe(frm, "txtFacConv", "2.5")
+            Llama(frm, "tstAgregar_Click", frm, EventArgs.Empty)
+        End Using
+        Dim dt As DataTable = Sql("SELECT factconv, uenom, uanom, uidestruc, uidadmin FROM unidad_conversion WHERE cidprodu01 = @p0", 9602)
+        Assert.True(avisos.Count = 0 AndAlso dt.Rows.Count = 1, String.Join(" | ", avisos))
+        Assert.Equal(2.5D, CDec(dt.Rows(0)("factconv")))
+        Assert.Equal("KILOGRAMO", dt.Rows(0)("uenom").ToString.Trim)
+        Assert.Equal("PIEZA", dt.Rows(0)("uanom").ToString.Trim)
+        ' Eliminar: la fila elegida del factor, con la confirmación contestada que sí.
+        Dim conversiones As DataGridView = CType(Campo(frm, "dgvConversiones"), DataGridView)
+        conversiones.CurrentCell = conversiones.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codigo").Value.ToString.Trim = "MP9602").Cells("codigo")
+        Using ContestaSi(avisos)
+            Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+        End Using
+        frm.Hide()
+        Assert.True(Sql("SELECT ident FROM unidad_conversion WHERE cidprodu01 = @p0", 9602).Rows.Count = 0, String.Join(" | ", avisos))
+        BorraSiembra()
+    End Sub
+
+    ' En la búsqueda F3 (FrmGen002_Busquedas) elige el renglón del código, como el usuario; si en
+    ' 5 s no aparece, anota lo que hay y cierra la búsqueda.
+    Private Shared Function EligeEnBusqueda(codigo As String, avisos As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        Dim vueltas As Integer = 0
+        AddHandler t.Tick, Sub()
+                               Dim f As FrmGen002_Busquedas = Application.OpenForms.OfType(Of FrmGen002_Busquedas)().FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               Dim grid As DataGridView = CType(Campo(f, "ContieneDat"), DataGridView)
+                               Dim fila = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(0).Value).Trim = codigo)
+                               vueltas += 1
+                               If fila Is Nothing AndAlso vueltas < 25 Then Exit Sub
+                               t.Stop()
+                               If fila Is Nothing Then
+                                   avisos.Add("búsqueda sin " & codigo & ": " & grid.Rows.Count & " renglones")
+                                   f.Close()
+                                   Exit Sub
+                               End If
+                               grid.CurrentCell = fila.Cells(0)
+                               Llama(f, "SeleccionaRegistro")
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ' Producto terminado 9603 (estructura óptima, operación 9603) con un componente 9604 de costo estándar 5.
+    Private Shared Sub SiembraEstructura()
+        SiembraProducto(9603, "PT9603", "PRODUCTO SIMULADO")
+        SiembraProducto(9604, "MP9604", "MATERIA SIMULADA")
+        Sql("UPDATE admProductos SET CCONTROLEXISTENCIA = 2, CMETODOCOSTEO = 0, CCOSTOESTANDAR = 5 WHERE CIDPRODUCTO = @p0", 9604)
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9603, 9604)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E9603', 'PT9603', 9603, 9603, 'OPERACION', 0, 1, '1', 1, 'P96', 1)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('E9603', 'MP9604', 'MATERIA SIMULADA', 9604, 9603, 'OPERACION', 0, 3, '1', 2, 'P96', 1)")
+        Sql("DELETE FROM procesos WHERE clave = @p0", "P96")
+        Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P96', 'PROCESO 96', 3600, 0, 0, 0, 0, 0, 0, 1)")
+    End Sub
+
+    ' FrmIng13 no se abre aquí: su diseñador pasa por la capa de protección (p. ej. BorderStyle de
+    ' grdExplosion), así que Analizar/Excel no tienen prueba.
+
+    <Fact>
+    Public Sub ImplosionMuestraLoRequeridoYLaExistenciaDelComponente()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", 9605)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (@p0, 9604, 1, 12, 1, 1, @p1)", 9605, Today.AddDays(-1))
+        Dim frm As New FrmIng24
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            Using EligeEnBusqueda("PT9603", avisos)
+                Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
+            End Using
+        End Using
+        frm.Hide()
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", 9605)
+        Dim lista As DataGridView = CType(Campo(frm, "tgvListaMat"), DataGridView)
+        Dim filas As String = String.Join(" / ", lista.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(";", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))))
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & " || " & filas)
+        ' Raíz PT9603 y su componente: 2 requeridos por pieza, 12 en existencia, alcanza para 6.
+        Assert.Equal("PT9603", Convert.ToString(lista.Rows(0).Cells(0).Value))
+        Dim componente As DataGridViewRow = lista.Rows(1)
+        Assert.Equal("MP9604", Convert.ToString(componente.Cells(0).Value))
+        Assert.Equal(2D, CDec(componente.Cells(4).Value))
+        Assert.Equal(12D, CDec(componente.Cells(5).Value))
+        Assert.Equal(6D, CDec(componente.Cells(6).Value))
+        BorraSiembra()
+    End Sub
+
 End Class

@@ -100,4 +100,169 @@ Public Class CostosTests
         End Using
     End Sub
 
+    ' Corre una prueba con la cultura del programa (fechas dd/MM/yyyy).
+    Private Shared Sub EnCulturaMx(prueba As Action)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            prueba()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    ' Contesta "Sí" (Yes) al primer aviso modal que pregunte y guarda su texto.
+    Private Shared Function ContestaSi(avisos As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name.Contains("MessageBox") Then
+                                       Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
+                                       If si Is Nothing Then Continue For
+                                       t.Stop()
+                                       Dim texto = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                       si.PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ' Trabajo, como usuario: menú Costos > "Centro de costo producción" abre FrmCos15 con
+    ' sTipoCentro "PROD"; código, descripción y un proceso del combo, Guardar. Luego Eliminar.
+    <Fact>
+    Public Sub CentroDeCostoSeGuardaDesdeElMenuYSeElimina()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblconcepgastosprinovio WHERE codconcep = @p0", "CC9701")
+        Sql("DELETE FROM procesos WHERE id_pross = @p0", 9701)
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (@p0, 'C97', 'PROCESO COSTOS 9701')", 9701)
+        Dim avisos As New List(Of String)
+        Dim titulo As String = Nothing
+        Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
+            SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = "M60008")
+        Dim trabajo As New Timer With {.Interval = 300}
+        AddHandler trabajo.Tick, Sub()
+                                     Dim frm As FrmCos15 = Application.OpenForms.OfType(Of FrmCos15)().FirstOrDefault()
+                                     If frm Is Nothing Then Exit Sub
+                                     trabajo.Stop()
+                                     titulo = frm.Text
+                                     frm.tstFormula.PerformClick()
+                                     frm.txtCodigoP.Text = "CC9701"
+                                     frm.txtNombreP.Text = "CENTRO PRUEBA 9701"
+                                     frm.cmbProcesos.SelectedValue = 9701
+                                     frm.tstAnalizar.PerformClick()
+                                     frm.Close()
+                                 End Sub
+        Using t As Timer = CierraAvisos(avisos)
+            trabajo.Start()
+            opcion.PerformClick()
+        End Using
+        trabajo.Dispose()
+        Assert.Equal({"La transacción se realizó de forma satisfactoria"}, avisos)
+        Dim dt As DataTable = Sql("SELECT nomconcep, idproceso, tipo, tipogasto, estado FROM tblconcepgastosprinovio WHERE codconcep = @p0", "CC9701")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("CENTRO PRUEBA 9701", dt.Rows(0)(0).ToString)
+        Assert.Equal(9701D, CDec(dt.Rows(0)(1)))
+        Assert.Equal(1D, CDec(dt.Rows(0)(2)))
+
+        avisos.Clear()
+        Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmCos15
+            frm.sTipoCentro = "PROD"
+            frm.Show()
+            frm.txtCodigoP.Text = "CC9701"
+            frm.tstGrafico.PerformClick()
+            Assert.Equal("", frm.txtCodigoP.Text)
+        End Using
+        Assert.Equal({"Deseas eliminar este registro", "La transacción se completo de forma exitosa"}, avisos)
+        Assert.Equal(0, Sql("SELECT 1 FROM tblconcepgastosprinovio WHERE codconcep = @p0", "CC9701").Rows.Count)
+        Sql("DELETE FROM procesos WHERE id_pross = @p0", 9701)
+    End Sub
+
+    ' Regla: sin proceso asignado el centro no se guarda.
+    <Fact>
+    Public Sub CentroDeCostoSinProcesoNoSeGuarda()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos15
+            frm.sTipoCentro = "SERV"
+            frm.Show()
+            frm.txtCodigoP.Text = "CC9702"
+            frm.txtNombreP.Text = "SIN PROCESO"
+            frm.tstAnalizar.PerformClick()
+        End Using
+        Assert.Equal({"Por lo menos un proceso debe ser asignado al centro de costos"}, avisos)
+        Assert.Equal(0, Sql("SELECT 1 FROM tblconcepgastosprinovio WHERE codconcep = @p0", "CC9702").Rows.Count)
+    End Sub
+
+    ' Trabajo: Gastos Ind. de fabricación (FrmCos13, sTipoGasto "GIF"): Nuevo, código, cuentas,
+    ' montos, Guardar; el gasto queda en tblgextras, su monto del mes en tblmonext y en el grid.
+    <Fact>
+    Public Sub GastoIndirectoSeGuardaConSuMontoDelMes()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = @p0)", "G9701")
+        Sql("DELETE FROM tblgextras WHERE codgtoext = @p0", "G9701")
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos13
+                            frm.sTipoGasto = "GIF"
+                            frm.Show()
+                            frm.tsbNuevo.PerformClick()
+                            frm.txtCodigo.Text = "G9701"
+                            frm.TxtDescrip.Text = "LUZ PRUEBA"
+                            frm.txtCtaCargo.Text = "5101"
+                            frm.txtCtaAbono.Text = "2101"
+                            frm.txtMonto.Text = "1500"
+                            frm.txtMonto1.Text = "1200"
+                            frm.rdbFijo.Checked = True
+                            frm.dtpfechaMov.Value = Now.Date
+                            frm.tsbGuardar.PerformClick()
+                            Dim fila As DataGridViewRow = frm.dgvMontos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "G9701")
+                            Assert.Equal("Fijo", fila.Cells(7).Value)
+                            Assert.Equal(-300.0, CDbl(fila.Cells(6).Value))
+                        End Using
+                    End Sub)
+        Assert.Equal({"Transacción exitosa"}, avisos)
+        Dim dt As DataTable = Sql("SELECT g.tipogasto, g.tipo, m.monto, m.monto1 FROM tblgextras g INNER JOIN tblmonext m ON m.idgtoext = g.idgtoext WHERE g.codgtoext = @p0", "G9701")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("GIF", dt.Rows(0)(0).ToString)
+        Assert.Equal(1500D, CDec(dt.Rows(0)(2)))
+        Assert.Equal(1200D, CDec(dt.Rows(0)(3)))
+        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = @p0)", "G9701")
+        Sql("DELETE FROM tblgextras WHERE codgtoext = @p0", "G9701")
+    End Sub
+
+    ' Trabajo: reporte "Prorrateo por orden" (FrmRpCos02), por folio del prorrateo CT 9701,
+    ' Aceptar: el grid lleva el renglón prorrateado y el subtotal (cantidad × (nuevo − anterior)).
+    <Fact>
+    Public Sub ReporteDeProrrateoPorFolioArmaRenglonYSubtotal()
+        AbreEmpresaDemo()
+        BorraProrrateo(9701)
+        Sql("INSERT INTO transacciodocto (concep, folio, fecha, sistemorig) VALUES ('CT', @p0, '15/01/2030', 'LORLEREL')", 9701)
+        Dim iddocto As Integer = CInt(Sql("SELECT iddocto FROM transacciodocto WHERE concep='CT' AND folio=@p0", 9701)(0)(0))
+        Sql("INSERT INTO transacciomovi (iddocto, consec, unidades, codprod, idprod) VALUES (@p0, 1, 1, 'PT001', 1)", iddocto)
+        Sql("INSERT INTO tblprorrateoop (folio, ordprod, codigo, descrip, cantidad, costoant, costonue, tipo, usuario, hora) VALUES (@p0, '9701', 'PT001', 'PRODUCTO TERMINADO UNO', 10, 5, 5.5, 'P', 'SUPERVISOR', '10:00')", 9701)
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmRpCos02
+            frm.Show()
+            frm.rdbFolio.Checked = True
+            frm.txtProdIni.Text = "9701"
+            frm.txtProdFin.Text = "9701"
+            frm.tsbAceptarMovEnl.PerformClick()
+            Dim grid As DataGridView = frm.dgv1
+            Assert.Equal(2, grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.Equal("9701", grid.Rows(0).Cells(0).Value.ToString)
+            Assert.Equal(5D, CDec(grid.Rows(0).Cells(9).Value))
+            Assert.Equal(5.0, CDbl(grid.Rows(1).Cells(10).Value))
+        End Using
+        BorraProrrateo(9701)
+    End Sub
+
+    Private Shared Sub BorraProrrateo(folio As Integer)
+        Sql("DELETE FROM tblprorrateoop WHERE folio=@p0", folio)
+        Sql("DELETE FROM transacciomovi WHERE iddocto IN (SELECT iddocto FROM transacciodocto WHERE concep='CT' AND folio=@p0)", folio)
+        Sql("DELETE FROM transacciodocto WHERE concep='CT' AND folio=@p0", folio)
+    End Sub
+
 End Class

@@ -34,7 +34,12 @@ Public Class frmRptCopper
         ' ident. Each label is orden, folio, "->" and tipodoc joined and trimmed.
         dtTabla1 = iCLSdevuelveDts.DevuelveDTS("ident,RTRIM(LTRIM(STR(orden)+folio+'->'+tipodoc)) folio", "planea_produccion", "WHERE padre='0' ORDER BY orden").Tables(0)
         dtTabla3 = iCLSdevuelveDts.DevuelveDTS("id_pross,nombre", "procesos", "").Tables(0)
-        dtTabla5 = iCLSdevuelveDts.DevuelveDTS("distinct cidprodu01,M5.cnombrep01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "WHERE padre='0'").Tables(0)
+        If OdbConnection.sTipoSistema = "AdminPAQ" Then
+            dtTabla5 = iCLSdevuelveDts.DevuelveDTS("distinct cidprodu01,M5.cnombrep01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "WHERE padre='0'").Tables(0)
+        Else
+            ' Enmienda: fuera de AdminPAQ el catálogo de productos es admProductos (mgw10005 no existe).
+            dtTabla5 = ClsFuncionesTK.ConsultaParametros("SELECT DISTINCT M5.CIDPRODUCTO cidprodu01,M5.CNOMBREPRODUCTO cnombrep01 FROM planea_produccion PP INNER JOIN admProductos M5 ON PP.idprodu01=M5.CIDPRODUCTO WHERE padre='0'")
+        End If
     End Sub
     ''' <summary>
     ''' Runs on the UI thread after DoWork. Only the start lists are bound here. The end lists are
@@ -298,7 +303,12 @@ Public Class frmRptCopper
         Dim idInicio As String = cmbProdIni.SelectedValue
         ' Same rule for products, still restricted to planea_produccion rows with padre='0' as in
         ' the start list.
-        dtTabla6 = iCLSdevuelveDts.DevuelveDTS("distinct cidprodu01,M5.cnombrep01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "WHERE padre='0' and cidprodu01>=" & idInicio).Tables(0)
+        If OdbConnection.sTipoSistema = "AdminPAQ" Then
+            dtTabla6 = iCLSdevuelveDts.DevuelveDTS("distinct cidprodu01,M5.cnombrep01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "WHERE padre='0' and cidprodu01>=" & idInicio).Tables(0)
+        Else
+            ' Enmienda: igual que la lista de inicio.
+            dtTabla6 = ClsFuncionesTK.ConsultaParametros("SELECT DISTINCT M5.CIDPRODUCTO cidprodu01,M5.CNOMBREPRODUCTO cnombrep01 FROM planea_produccion PP INNER JOIN admProductos M5 ON PP.idprodu01=M5.CIDPRODUCTO WHERE padre='0' AND M5.CIDPRODUCTO>=@p0", CInt(idInicio))
+        End If
         cmbProdFin.DataSource = dtTabla6
     End Sub
 

@@ -265,4 +265,146 @@ Public Class CostosTests
         Sql("DELETE FROM transacciodocto WHERE concep='CT' AND folio=@p0", folio)
     End Sub
 
+    ' Producto del anfitrión con las claves 9740-9799 de estas pruebas.
+    Private Shared Sub SiembraProducto(id As Integer, codigo As String, nombre As String)
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = @p0", id)
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CSTATUSPRODUCTO, CTIPOPRODUCTO, CIDUNIDADBASE, CCONTROLEXISTENCIA) VALUES (@p0, @p1, @p2, 1, 1, 1, 1)", id, codigo, nombre)
+    End Sub
+
+    ' Simulador (FrmCos01): el código tecleado trae su nombre al salir de la caja; uno inexistente
+    ' y Calcular sin código avisan en la línea de mensajes.
+    <Fact>
+    Public Sub SimuladorBuscaElCodigoYExigeProducto()
+        AbreEmpresaDemo()
+        SiembraProducto(9740, "PT9740", "PRODUCTO SIMULADOR")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
+            frm.Show()
+            frm.tsbNuevo.PerformClick()
+            frm.txtCodigoP.Text = "PT9740"
+            frm.txtCodigoP.Focus()
+            frm.txtCantidad.Focus()
+            Assert.Equal("PRODUCTO SIMULADOR", frm.txtNombreP.Text)
+            Assert.Equal(9740, frm.idProd)
+            frm.txtCodigoP.Text = "NOEXISTE"
+            frm.txtCodigoP.Focus()
+            frm.txtCantidad.Focus()
+            Assert.Equal("Código de producto no existe", frm.LblInfo.Text)
+            frm.txtCodigoP.Text = ""
+            frm.TsbCalcular.PerformClick()
+            Assert.Equal("No existe el código del producto", frm.LblInfo.Text)
+            Assert.Equal("0.0", frm.txtCostoProd.Text)
+        End Using
+        Assert.Empty(avisos)
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = @p0", 9740)
+    End Sub
+
+    ' Folio 9740 de distribución: un servicio (9742) repartido a la orden OP9740 del producto 9740,
+    ' cuya entrada (movimiento 9740, documento 9740) costó 1500 capturado.
+    Private Shared Sub SiembraDistribucion(estadoContable As Integer)
+        BorraDistribucion()
+        SiembraProducto(9740, "PT9740", "PRODUCTO DISTRIBUIDO")
+        SiembraProducto(9742, "SV9742", "SERVICIO LUZ")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9740, 32, 9740, @p0, 1)", estadoContable)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9740, 9740, 32, 9740, 10, 1500, 'OP9740')")
+        Sql("INSERT INTO tblmovcostos (ordprod, costo, idprodu01, iddocto, cantidad, idmovim, concepto, tipo) VALUES ('OP9740', 300, 9742, 9740, 10, 9740, '99', 'SV')")
+        Dim idMovCosto As Object = Sql("SELECT MAX(idmovcosto) FROM tblmovcostos WHERE ordprod = 'OP9740'")(0)(0)
+        Sql("INSERT INTO tblDistribucion (folio, fecha, Ordenpro, idprodu01, idservic, cantidad, costouni, costoord, factor, resultad, composic, distribu, idmovcosto) VALUES (9740, @p0, 'OP9740', 9740, 9742, 10, 150, 1500, 2, 3, 1, 300, @p1)", New Date(2030, 1, 15), idMovCosto)
+    End Sub
+
+    Private Shared Sub BorraDistribucion()
+        Sql("DELETE FROM tblmovcostos WHERE ordprod = 'OP9740'")
+        Sql("DELETE FROM tblDistribucion WHERE folio = 9740")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = 9740")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO = 9740")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9740, 9742)")
+    End Sub
+
+    ' Trabajo (FrmCos11): ver el folio 9740 y eliminarlo; la entrada vuelve a su costo sin la
+    ' distribución (1500 - 300) y se borran la distribución y su movimiento de costo 99.
+    <Fact>
+    Public Sub FolioDeDistribucionSeVeYSeRevierte()
+        AbreEmpresaDemo()
+        SiembraDistribucion(1)
+        Dim avisos As New List(Of String)
+        Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmCos11
+            frm.Show()
+            frm.txtFolio.Text = "9740"
+            Llama(frm, "llenar_Prorrateo")
+            Dim grid As DataGridView = frm.dgvProrrateo
+            Assert.Equal(3, grid.Rows.Count)
+            Assert.Equal("SV9742", grid.Rows(0).Cells(0).Value)
+            Assert.Equal("OP9740", grid.Rows(1).Cells(0).Value)
+            Assert.Equal("PT9740", grid.Rows(1).Cells(1).Value)
+            Assert.Equal(300D, CDec(grid.Rows(1).Cells(9).Value))
+            frm.tsbGuardar.PerformClick()
+            Assert.Equal(0, grid.Rows.Count)
+        End Using
+        Assert.Equal(2, avisos.Count)
+        Assert.Equal("La transación se realizo de forma exitosa", avisos(1))
+        Assert.Equal(1200.0, CDbl(Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO = 9740")(0)(0)))
+        Assert.Equal(0, Sql("SELECT 1 FROM tblDistribucion WHERE folio = 9740").Rows.Count)
+        Assert.Equal(0, Sql("SELECT 1 FROM tblmovcostos WHERE ordprod = 'OP9740'").Rows.Count)
+        BorraDistribucion()
+    End Sub
+
+    ' Regla: si la entrada de la orden ya está contabilizada, el folio no se revierte.
+    <Fact>
+    Public Sub FolioContabilizadoNoSeRevierte()
+        AbreEmpresaDemo()
+        SiembraDistribucion(2)
+        Dim avisos As New List(Of String)
+        Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmCos11
+            frm.Show()
+            frm.txtFolio.Text = "9740"
+            Llama(frm, "llenar_Prorrateo")
+            frm.tsbGuardar.PerformClick()
+        End Using
+        Assert.StartsWith("Los siguientes Folios de documentos de entrada ya se encuentran contabilizados", avisos.Last())
+        Assert.Equal(1500.0, CDbl(Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO = 9740")(0)(0)))
+        Assert.Equal(1, Sql("SELECT 1 FROM tblDistribucion WHERE folio = 9740").Rows.Count)
+        BorraDistribucion()
+    End Sub
+
+    ' Elige en un combo ligado el renglón cuya columna vale el texto dado.
+    Private Shared Sub Elige(cmb As ComboBox, columna As String, valor As String)
+        For i As Integer = 0 To cmb.Items.Count - 1
+            If CType(cmb.Items(i), DataRowView)(columna).ToString.Trim = valor Then cmb.SelectedIndex = i : Exit Sub
+        Next
+        Throw New Exception("No está " & valor & " en " & cmb.Name)
+    End Sub
+
+    ' Regla (frmRptCopper, Generar): órdenes, procesos y productos sembrados (claves 9743/9744)
+    ' llenan los combos; un rango de procesos sin órdenes avisa que no hay resultado.
+    <Fact>
+    Public Sub CierrePorRecosteoSinResultadoAvisa()
+        AbreEmpresaDemo()
+        SiembraProducto(9743, "PT9743", "CABLE COBRE")
+        Sql("DELETE FROM planea_produccion WHERE orden = 9743")
+        Sql("DELETE FROM procesos WHERE id_pross IN (9743, 9744)")
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9743, 'P9743', 'TREFILADO 9743'), (9744, 'P9744', 'CABLEADO 9744')")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, tipodoc, proceso, maquina, producir, cnombrep01) VALUES ('0', 'O9743', 9743, 9743, 'A', 'OP', 'P9743', 'MAQ-9743', 25, 'CABLE COBRE')")
+        Dim ident As String = Sql("SELECT ident FROM planea_produccion WHERE orden = 9743")(0)(0).ToString
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New frmRptCopper
+            frm.Show()
+            Dim limite As Date = Now.AddSeconds(20)
+            Do While frm.cmbProdIni.DataSource Is Nothing AndAlso Now < limite
+                Application.DoEvents()
+            Loop
+            Elige(frm.cmbOpInicio, "ident", ident)
+            Elige(frm.cmbOpFin, "ident", ident)
+            Elige(frm.cmbProcesoIni, "id_pross", "9744")
+            Elige(frm.cmbProcesoFin, "id_pross", "9744")
+            Elige(frm.cmbProdIni, "cidprodu01", "9743")
+            Elige(frm.cmbProdFin, "cidprodu01", "9743")
+            frm.tsbNuevo.PerformClick()
+            Assert.Equal("La combinacion de los filtros no arrojo ningún resultado", frm.LblInfo.Text)
+        End Using
+        Assert.Empty(avisos)
+        Sql("DELETE FROM planea_produccion WHERE orden = 9743")
+        Sql("DELETE FROM procesos WHERE id_pross IN (9743, 9744)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9743")
+    End Sub
+
 End Class

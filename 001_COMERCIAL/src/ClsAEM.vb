@@ -46,6 +46,8 @@ Public Class ClsAEM
     End Property
     Public Sub llenaListBox(ByVal dgv_aux As DataGridView, ByVal dgv_dispo As DataGridView, ByVal dgv_usados As DataGridView, ByRef bol As Boolean)
         Dim rowl As Integer = dgv_aux.RowCount
+        ' Enmienda: una fila de valores por renglón de tksmenu (el catálogo tiene más de nueve).
+        ReDim valores(rowl, 6)
         Dim k As Integer = 0
         For i = 0 To rowl - 1
             ' The column order follows the select list in LlenaCatalogo: idmenu, nombrem, edom,
@@ -130,7 +132,7 @@ Public Class ClsAEM
             ' This removes the current row, so the current row must be the entry whose name and id
             ' were passed in.
             dgv_dispo.Rows.Remove(dgv_dispo.CurrentRow)
-            For i = 0 To 7
+            For i = 0 To valores.GetUpperBound(0)
                 If valores(i, 0) = idtema Then
                     valores(i, 2) = "1"
                 End If
@@ -147,7 +149,7 @@ Public Class ClsAEM
             ai.AsignarIconos(nombre, image)
             dgv_dispo.Rows.Insert(0, image, nombreq, idtemq)
             dgv_usados.Rows.Remove(dgv_usados.CurrentRow)
-            For i = 0 To 7
+            For i = 0 To valores.GetUpperBound(0)
                 If valores(i, 0) = idtemq Then
                     valores(i, 2) = "0"
                 End If
@@ -170,6 +172,8 @@ Public Class ClsAEM
         ' The grid is bound to the BindingSource first and then given its table. llenaListBox
         ' reads the rows straight from dgv_aux, so it must come after this and after the trim.
         bdsDatos.DataSource = Me.dtsEnlaza.Tables(0)
+        ' Enmienda: la rejilla de Mono no sigue el cambio de origen del BindingSource; se enlaza de nuevo.
+        dgv_aux.DataSource = Nothing : llena.llenarGrid(dgv_aux, Me.bdsDatos)
         llena.TrimDataGridView(dgv_aux)
         llenaListBox(dgv_aux, dgv_dispo, dgv_usados, bol)
         Return bol
@@ -183,7 +187,7 @@ Public Class ClsAEM
             iClsManttoTablas.operacion("UPDATE tksmenu SET idc= 0")
             For i = 0 To (ru - 1)
                 idu = CInt(dgv_usados.Item(2, i).Value().ToString())
-                For j = 0 To 7
+                For j = 0 To valores.GetUpperBound(0)
                     If valores(j, 0) = idu Then
                         ' idc records the position in the chosen grid, starting at 1. The third
                         ' row gets idc=3, which makes it the third button because the toolbar
@@ -197,7 +201,7 @@ Public Class ClsAEM
             Next
             For k = 0 To rd - 1
                 idd = CInt(dgv_dispo.Item(2, k).Value().ToString())
-                For l = 0 To 7
+                For l = 0 To valores.GetUpperBound(0)
                     If valores(l, 0) = idd Then
                         ActualizaDatos(" tksmenu ", " edom ", valores(l, 2), "idmenu=" & idd)
                     End If
@@ -528,7 +532,7 @@ Public Class ClsAEM
     Private Sub OptenerNombreImagen(ByVal id As String, ByRef nombreimagen As String)
         ' CInt throws when id is not numeric, so ids must come from the grids' id column.
         Dim Priv As Integer = CInt(id)
-        For i = 0 To 7
+        For i = 0 To valores.GetUpperBound(0)
             Dim sClav = valores(i, 0)
             If sClav <> Nothing Or sClav <> "" Then
                 Dim centroSIDs As String = valores(i, 0).Trim
@@ -540,7 +544,7 @@ Public Class ClsAEM
     End Sub
     Public Sub HabilitaBoton(ByVal tst1 As ToolStripButton, ByVal tst2 As ToolStripButton, ByVal tst3 As ToolStripButton, ByVal tst4 As ToolStripButton, ByVal tst5 As ToolStripButton, ByVal tst6 As ToolStripButton, ByVal tst7 As ToolStripButton, ByVal tst8 As ToolStripButton, ByVal IDuser As Integer, ByVal bole As String(,))
         ' Each menu row here is taken as the button slot with the same index.
-        dts = consulta.DevuelveDTS(" nomm ", " tksmenu ", " WHERE edom=1 and estado=1", 0)
+        dts = consulta.DevuelveDTS(" nomm ", " tksmenu ", " WHERE edom=1 and estado=1 order by idc", 0) ' Enmienda: en el orden de los botones (idc)
         Dim dtm As DataTable = dts.Tables(0)
         If dtm.Rows.Count > 0 Then
             ' With no access rows for this user, bole column 2 is not touched and the buttons keep

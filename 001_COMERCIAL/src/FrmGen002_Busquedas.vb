@@ -122,6 +122,8 @@ Public Class FrmGen002_Busquedas
     Private Sub CargarMiDataTable()
         clsMiControl.llenarGrid(ContieneDat, bsDatos)
         bsDatos.DataSource = dt
+        ' Enmienda: la rejilla de Mono no sigue el cambio de origen del BindingSource; se enlaza de nuevo.
+        ContieneDat.DataSource = Nothing : clsMiControl.llenarGrid(ContieneDat, bsDatos)
 
         clsMiControl.TrimDataGridView(ContieneDat)
         With ContieneDat
@@ -152,7 +154,8 @@ Public Class FrmGen002_Busquedas
 
             Dim sQuerys = (From catalog In dt
                            Where (UCase(catalog.Item("Codigo")) Like sBuscacadena Or UCase(catalog.Item("Descripcion")) Like sBuscacadena))
-            ContieneDat.DataSource = sQuerys.AsDataView
+            ' Enmienda: Mono no tiene AsDataView (PlatformNotSupportedException); se muestra una copia de las filas filtradas.
+            ContieneDat.DataSource = If(sQuerys.Any(), sQuerys.CopyToDataTable(), dt.Clone())
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

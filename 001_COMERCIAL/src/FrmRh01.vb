@@ -239,6 +239,7 @@ Public Class FrmRh01
                         End If
                     Next
                     dgvTurnosNoLab.Rows.Clear()
+                    limpiaDatos()
                     Me.BackgroundWorker1.RunWorkerAsync()
                 Else
                     Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "No existen Ciclos de Poducción capturados, favor de verificarlo.", CNT_TRES)
@@ -268,12 +269,14 @@ Public Class FrmRh01
                         cmbConcepto.Focus()
                     Else
                         Call GuardarDatos(concepto, (cmbTurnos.SelectedIndex + CNT_UNO), dtpDiaNoLaboral.Text, txtCodigoM.Text, cmbConcepto.SelectedValue, idTurnoMaq)
+                        limpiaDatos()
                         Me.BackgroundWorker1.RunWorkerAsync()
                         Call Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Proceso terminado... Puede continuar", CNT_SIETE)
                     End If
                 End If
             End If
-            limpiaDatos()
+            ' Enmienda: limpiaDatos consulta la base (FechaServer) por la conexión que usa la recarga en segundo plano; tras guardar ya corrió antes de la recarga.
+            If Not Me.BackgroundWorker1.IsBusy Then limpiaDatos()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

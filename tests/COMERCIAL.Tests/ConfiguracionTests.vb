@@ -122,4 +122,265 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' Accesos directos (MenuPrinovio: Modificar, pasar opciones, ▼, Guardar en tksmenu) y los botones
+    ' tst1…tst8 de la ventana principal que ClsAEM arma con ellos.
+    <Fact>
+    Public Sub AccesosDirectosGuardadosEnMenuPrinovioAparecenEnLaVentanaPrincipal()
+        AbreEmpresaDemo()
+        Dim principal = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal
+        principal.Usuario = 9901
+        Sql("DELETE FROM tblaccesostks WHERE iduser = @p0", 9901)
+        Sql("INSERT INTO tblaccesostks(iduser, idacceso, operacion, edoitem) VALUES (@p0, 'M80006', 0, 1)", 9901)
+        Sql("INSERT INTO tblaccesostks(iduser, idacceso, operacion, edoitem) VALUES (@p0, 'M80004', 0, 0)", 9901)
+        Sql("UPDATE tksmenu SET edom = 0, idc = 0")
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New MenuPrinovio
+        Try
+            frm.Show()
+            Llama(frm, "tstModificar_Click", frm, EventArgs.Empty)
+            Dim dispo = CType(Campo(frm, "dgv_dispo"), DataGridView)
+            Dim usados = CType(Campo(frm, "dgv_usados"), DataGridView)
+            For Each id In {"30", "31"}
+                dispo.CurrentCell = dispo.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value).Trim = id).Cells(1)
+                Llama(frm, "pbagr_Click", frm, EventArgs.Empty)
+            Next
+            usados.CurrentCell = usados.Rows(0).Cells(0)
+            Llama(frm, "Button2_Click", frm, EventArgs.Empty)
+            Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+            Dim dt As DataTable = Sql("SELECT idmenu, idc FROM tksmenu WHERE edom = 1 ORDER BY idc")
+            Assert.Equal({"30:1", "31:2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+            Dim aem As New ClsAEM With {.StrRutaDatos = principal.PRutaEmpresa}
+            aem.AgregaIconosBotones(principal.tst1, principal.tst2, principal.tst3, principal.tst4, principal.tst5, principal.tst6, principal.tst7, principal.tst8, principal.bole)
+            aem.BIconos(principal.bole, principal.tst1, principal.tst2, principal.tst3, principal.tst4, principal.tst5, principal.tst6, principal.tst7, principal.tst8)
+            aem.HabilitaBoton(principal.tst1, principal.tst2, principal.tst3, principal.tst4, principal.tst5, principal.tst6, principal.tst7, principal.tst8, 9901, principal.bole)
+            Assert.Equal("Dias no laborales", principal.tst1.Text)
+            Assert.Equal("Permisos", principal.tst2.Text)
+            Assert.Equal({"True", "True", "False"}, {principal.bole(0, 0), principal.bole(1, 0), principal.bole(2, 0)})
+            Assert.True(principal.tst1.Enabled)
+            Assert.False(principal.tst2.Enabled)
+            Assert.Empty(avisos)
+        Finally
+            t.Stop()
+            frm.Hide()
+            Sql("UPDATE tksmenu SET edom = 0, idc = 0")
+            Sql("DELETE FROM tblaccesostks WHERE iduser = @p0", 9901)
+        End Try
+    End Sub
+
+    ' La barra tiene ocho botones: con ocho accesos elegidos, MenuPrinovio no deja pasar un noveno.
+    <Fact>
+    Public Sub MenuPrinovioNoAceptaMasDeOchoAccesos()
+        AbreEmpresaDemo()
+        Sql("UPDATE tksmenu SET edom = 1, idc = idmenu WHERE idmenu <= 8")
+        Dim frm As New MenuPrinovio
+        Try
+            frm.Show()
+            Llama(frm, "tstModificar_Click", frm, EventArgs.Empty)
+            Dim dispo = CType(Campo(frm, "dgv_dispo"), DataGridView)
+            dispo.CurrentCell = dispo.Rows(0).Cells(1)
+            Llama(frm, "pbagr_Click", frm, EventArgs.Empty)
+            Assert.Equal(8, CType(Campo(frm, "dgv_usados"), DataGridView).Rows.Count)
+            Assert.Equal("Solo debe seleccionar 8 accesos directos", CType(Campo(frm, "lblMensajes"), Label).Text)
+        Finally
+            frm.Hide()
+            Sql("UPDATE tksmenu SET edom = 0, idc = 0")
+        End Try
+    End Sub
+
+    ' Contesta "Sí" a la pregunta modal (MessageBox YesNo) que muestre la forma.
+    Private Shared Function ContestaSi() As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name.Contains("MessageBox") Then
+                                       f.DialogResult = DialogResult.Yes
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Sub EsperaCarga(frm As Form)
+        Dim limite = Date.Now.AddSeconds(20)
+        Do
+            Application.DoEvents()
+        Loop Until (CByte(Campo(frm, "datCargados")) = 2 AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy) OrElse Date.Now > limite
+    End Sub
+
+    ' Dos máquinas (MQ9901 con su grupo en el turno 9901 de dos ciclos, MQ9902) y dos conceptos de día no laboral.
+    Private Shared Sub SiembraMaquinas()
+        BorraMaquinas()
+        Sql("INSERT INTO tblconceptostk(ident, descrip, ctipodoc) VALUES (9901, 'PARO 9901', 80), (9902, 'MANTTO 9902', 80)")
+        Sql("INSERT INTO tblturnos(idturno, nombregrup, turnodiari) VALUES (9901, 'TURNO 9901', 2)")
+        Sql("INSERT INTO maquinas(clave, nombre, estado) VALUES (@p0, 'PRENSA 9901', 0), (@p1, 'TORNO 9902', 0)", "MQ9901", "MQ9902")
+        Sql("INSERT INTO grupos(idturno, proceso, maquina) VALUES (9901, '', @p0)", "MQ9901")
+    End Sub
+
+    Private Shared Sub BorraMaquinas()
+        Sql("DELETE FROM dias_no_laborales WHERE maquina = @p0", "MQ9901")
+        Sql("DELETE FROM grupos WHERE maquina = @p0", "MQ9901")
+        Sql("DELETE FROM maquinas WHERE clave IN (@p0, @p1)", "MQ9901", "MQ9902")
+        Sql("DELETE FROM tblturnos WHERE idturno = 9901")
+        Sql("DELETE FROM tblconceptostk WHERE ctipodoc = 80 AND ident IN (9901, 9902)")
+    End Sub
+
+    ' Búsqueda F3 (FrmGen002_Busquedas por CLSConfiguraControl.BuscaF3) desde la tecla F3 de la clave de
+    ' máquina en FrmRh01: se escribe para filtrar y Enter devuelve clave y nombre a la forma.
+    <Fact>
+    Public Sub BusquedaF3FiltraAlEscribirYEnterDevuelveLaMaquina()
+        AbreEmpresaDemo()
+        SiembraMaquinas()
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim filtrados As Integer = -1
+        Dim busca As New Timer With {.Interval = 200}
+        AddHandler busca.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of FrmGen002_Busquedas).FirstOrDefault()
+                                   If f Is Nothing OrElse Not f.Visible OrElse f.ContieneDat.Rows.Count = 0 Then Return
+                                   busca.Stop()
+                                   f.BuscaDat.Text = "PRENSA 99"
+                                   filtrados = f.ContieneDat.Rows.Count
+                                   Llama(f, "BuscaDat_KeyDown", f.BuscaDat, New KeyEventArgs(Keys.Enter))
+                               End Sub
+        Dim frm As New FrmRh01
+        Try
+            frm.Show()
+            EsperaCarga(frm)
+            busca.Start()
+            Llama(frm, "txtCodigoM_KeyDown", frm, New KeyEventArgs(Keys.F3))
+            Assert.Equal(1, filtrados)
+            Assert.Equal("MQ9901", CType(Campo(frm, "txtCodigoM"), TextBox).Text)
+            Assert.Equal("PRENSA 9901", CType(Campo(frm, "txtNombreM"), TextBox).Text)
+            Assert.Equal(2, CType(Campo(frm, "cmbTurnos"), ComboBox).Items.Count)
+            Assert.Empty(avisos)
+        Finally
+            busca.Stop()
+            t.Stop()
+            CType(Campo(frm, "txtCodigoM"), TextBox).Text = ""
+            frm.Hide()
+            BorraMaquinas()
+        End Try
+    End Sub
+
+    ' Días no laborales (FrmRh01): Nuevo, máquina, ciclo y fecha, Guardar; luego Eliminar ese renglón.
+    <Fact>
+    Public Sub DiaNoLaboralDeFrmRh01SeGuardaYSeElimina()
+        AbreEmpresaDemo()
+        SiembraMaquinas()
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
+        Dim frm As New FrmRh01
+        Try
+            frm.Show()
+            EsperaCarga(frm)
+            Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+            CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
+            Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
+            CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
+            CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 3)
+            Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+            EsperaCarga(frm)
+            Dim dt As DataTable = Sql("SELECT fecha, turno, concepto, idtblconce, idtblturno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901")
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal(New Date(2031, 3, 3), CDate(dt.Rows(0)("fecha")))
+            Assert.Equal({2, 9902, 9901}, {CInt(dt.Rows(0)("turno")), CInt(dt.Rows(0)("idtblconce")), CInt(dt.Rows(0)("idtblturno"))})
+            Assert.Equal("MANTTO 9902", dt.Rows(0)("concepto").ToString)
+            Dim dias = CType(Campo(frm, "dgvDiasNoLab"), DataGridView)
+            dias.CurrentCell = dias.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nmaquina").Value).Trim = "MQ9901").Cells("nfecha")
+            t.Stop()
+            Dim si = ContestaSi()
+            Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+            si.Stop()
+            t.Start()
+            EsperaCarga(frm)
+            Assert.Equal(0, Sql("SELECT fecha FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
+            Assert.Empty(avisos)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            t.Stop()
+            frm.Hide()
+            BorraMaquinas()
+        End Try
+    End Sub
+
+    ' Saldo cero (FrmGen23) borra unas setenta tablas compartidas de la empresa: sólo se prueba que no borra
+    ' nada con una clave equivocada ni cuando la confirmación no se contesta con "Sí".
+    <Fact>
+    Public Sub SaldoCeroSinClaveCorrectaNiConfirmacionNoBorraNada()
+        AbreEmpresaDemo()
+        SiembraMaquinas()
+        Sql("INSERT INTO dias_no_laborales(fecha, turno, concepto, maquina, idtblconce, idtblturno) VALUES ('20310303', 1, 'PARO 9901', @p0, 9901, 9901)", "MQ9901")
+        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmGen23
+        Try
+            frm.Show()
+            frm.mskAcceso.Text = "otra"
+            Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+            Assert.Equal("Contraseña incorrecta", frm.LblInfo.Text)
+            Assert.Empty(avisos)
+            frm.mskAcceso.Text = "admin"
+            Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+            Assert.Equal({"Estás a punto de eliminar datos ¿Deseas continuar?"}, avisos.ToArray())
+            Assert.Equal(1, Sql("SELECT turno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
+            Assert.Equal(2, Sql("SELECT clave FROM maquinas WHERE clave IN (@p0, @p1)", "MQ9901", "MQ9902").Rows.Count)
+        Finally
+            t.Stop()
+            frm.Hide()
+            BorraMaquinas()
+        End Try
+    End Sub
+
+    ' Ventanas de ayuda: Acerca de (FrmGen12, FrmGen16, FrmGen17) y Novedades (FrmGen30, que lee version.txt
+    ' junto al programa).
+    <Fact>
+    Public Sub AcercaDeYNovedadesAbrenConLaVersion()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim version As String = IO.Path.Combine(Application.StartupPath, "version.txt")
+        IO.File.WriteAllLines(version, {"si", "ver 6.0.4 prueba", "* Nuevo reporte de saldos", " - Corrige la fecha del pedido"})
+        Try
+            Using frm12 As New FrmGen12, frm16 As New FrmGen16, frm17 As New FrmGen17, frm30 As New FrmGen30
+                frm12.Show()
+                frm16.Show()
+                frm17.Show()
+                frm30.Show()
+                Assert.False(String.IsNullOrEmpty(frm12.lblVersion.Text))
+                Assert.Equal(OdbConnection.sVersion, frm16.lblVersion.Text)
+                Assert.Equal(OdbConnection.sVersion, frm17.lblVersion.Text)
+                Assert.True(frm30.chkVisializa.Checked)
+                Assert.Equal("* Nuevo reporte de saldos", frm30.lbl01.Text)
+                Assert.Contains(" - Corrige la fecha del pedido", frm30.txtNovedades.Text)
+            End Using
+        Finally
+            t.Stop()
+            IO.File.Delete(version)
+        End Try
+        Assert.Empty(avisos)
+    End Sub
+
+    ' Un reporte RDLC (FrmReportes02) mostrado por CLSdevuelveDts.activaReporte con su tabla y el logo.
+    <Fact>
+    Public Sub ActivaReporteMuestraElRdlcConSusDatos()
+        AbreEmpresaDemo()
+        OdbConnection.bErrorRep = 0
+        Dim filas = Sql("SELECT idmenu, nombrem FROM tksmenu WHERE idmenu < @p0", 4).AsEnumerable()
+        Using frm As New FrmReportes02("RptPrueba.rdlc", "DtsReportes_dttReportes", filas)
+            Call New CLSdevuelveDts().activaReporte(frm)
+            Dim reporte = frm.ReportViewer3.LocalReport
+            Assert.False(CBool(OdbConnection.bErrorRep))
+            Assert.True(frm.Visible)
+            Assert.EndsWith("ReportesPRINOVIO\RptPrueba.rdlc", reporte.ReportPath)
+            Assert.Equal({"DtsReportes_dttReportes", "DtsReportes_dttImagen"}, reporte.DataSources.Select(Function(d) d.Name).ToArray())
+            Assert.Same(filas, reporte.DataSources(0).Value)
+            Assert.False(reporte.ListRenderingExtensions().First(Function(x) x.Name = "Excel").Visible)
+        End Using
+    End Sub
+
 End Class

@@ -58,7 +58,8 @@ Public Class CLSdevuelveDts
 
                 If OdbConnection.SQLConnection.State() = ConnectionState.Closed Then OdbConnection.SQLConnection.Open()
                 If estatus = 1 Then
-                    sqlcomm = "SELECT " & campos & " From " & tabla & " " & condicion
+                    ' Enmienda: una consulta que ya empieza con WITH (FrmRptIng22) no lleva el SELECT delante.
+                    sqlcomm = If(campos.TrimStart().StartsWith("WITH", StringComparison.OrdinalIgnoreCase), "", "SELECT ") & campos & " From " & tabla & " " & condicion
                 Else
                     ' Enmienda: el SELECT faltaba en la ruta SQL salvo con estatus = 1; ningún llamador lo pone en campos.
                     sqlcomm = "SELECT " & campos & " From " & tabla & " " & condicion

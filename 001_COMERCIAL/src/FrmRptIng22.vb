@@ -15,10 +15,10 @@ Partial Public Class FrmRptIng22
     ''' These helper objects are not created here. Each stays Nothing until assigned, and any call
     ''' through one before then raises a NullReferenceException.
     ''' </summary>
-    Private ICLSConfiguraControl As CLSConfiguraControl
-    Private iCLSdevuelveDts As CLSdevuelveDts
-    Private iclsFuncionesTK As ClsFuncionesTK
-    Private iCLSLlenaControl As CLSLlenaControl
+    Private ICLSConfiguraControl As New CLSConfiguraControl ' Enmienda: sin New quedaban en Nothing y Load fallaba (FrmRptIng24 las crea igual).
+    Private iCLSdevuelveDts As New CLSdevuelveDts
+    Private iclsFuncionesTK As New ClsFuncionesTK
+    Private iCLSLlenaControl As New CLSLlenaControl
     ''' <summary>
     ''' A class-level Dim is Private, the same as the declarations around it. incidencia and
     ''' sIdConcep are Integers, so both start at 0 until set, and 0 cannot be told apart from a

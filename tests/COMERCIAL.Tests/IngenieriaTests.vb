@@ -354,4 +354,153 @@ Public Class IngenieriaTests
         BorraSiembra()
     End Sub
 
+    ' Espera (con los mensajes de la forma corriendo) a que se cumpla la condición, hasta 10 s.
+    Private Shared Sub Espera(condicion As Func(Of Boolean))
+        Dim limite As Date = Now.AddSeconds(10)
+        Do Until condicion() OrElse Now > limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub MateriaPrimaMuestraLaEstructuraYLaOrdenQueLaUsan()
+        AbreEmpresaDemo()
+        SiembraProducto(9640, "PT9640", "PRODUCTO CON MP")
+        SiembraProducto(9641, "MP9641", "MATERIA USADA")
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9640, 9641)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('0', 'E9640', 'PT9640', 9640, 0, 'OPERACION', 1, '1', 1, 'P96')")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('E9640', 'MP9641', 'MATERIA USADA', 9641, 0, 'OPERACION', 3, '1', 2, 'P96')")
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9640)
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, maquina, molde, cancel_vir) VALUES ('0', 'O9640', 9640, 1, 9640, 'A', 'MAQ-9640', 'OP', 0)")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, maquina, molde, cancel_vir) VALUES ('O9640', 'MP9641', 9641, 1, 9640, 'A', '', '', 0)")
+        Dim frm As New FrmIng15
+        Dim avisos As New List(Of String)
+        Dim estructuras As ComboBox = CType(Campo(frm, "cmbEstructura"), ComboBox)
+        Dim produccion As ComboBox = CType(Campo(frm, "cmbProduccion"), ComboBox)
+        Dim rejilla As DataGridView = CType(Campo(frm, "dgvProdPadres"), DataGridView)
+        Dim padres As New List(Of String)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            Espera(Function() produccion.DataSource IsNot Nothing OrElse avisos.Count > 0)
+            estructuras.SelectedValue = 9641D
+            Llama(frm, "cmbEstructura_SelectionChangeCommitted", frm, EventArgs.Empty)
+            padres.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("codigo").Value).Trim))
+            produccion.SelectedValue = 9641D
+            Llama(frm, "cmbProduccion_SelectionChangeCommitted", frm, EventArgs.Empty)
+            padres.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("orden_prod").Value).Trim))
+        End Using
+        frm.Hide()
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9640)
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        ' La materia 9641 la usa la estructura de PT9640 y la orden 9640A.
+        Assert.Equal({"PT9640", "9640A"}, padres.ToArray)
+        BorraSiembra()
+    End Sub
+
+    <Fact>
+    Public Sub ActualizarListaProductosConYSinEstructuraYFiltraPorProducto()
+        AbreEmpresaDemo()
+        Dim frm As New FrmIng20
+        Dim avisos As New List(Of String)
+        Dim rejilla As DataGridView = CType(Campo(frm, "dgvMolMaq"), DataGridView)
+        Dim filas As New List(Of String)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            Espera(Function() CType(Campo(frm, "tstRecargar"), ToolStripButton).Enabled AndAlso Campo(frm, "dtDatosMolMaq") IsNot Nothing)
+            ' Productos dados de alta con la forma abierta: Actualizar los trae.
+            SiembraProducto(9642, "PT9642", "PRODUCTO CON ESTRUCTURA")
+            SiembraProducto(9643, "PT9643", "PRODUCTO SIN ESTRUCTURA")
+            Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9642")
+            Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, codigo_m, estado, proceso) VALUES ('OP9642', 'OPERACION 9642', 1, 'OP9642', 1, 'P96')")
+            Dim molde As Integer = CInt(Sql("SELECT id_molde FROM moldes WHERE codigo_m = @p0", "OP9642").Rows(0)(0))
+            Sql("DELETE FROM estruc_producto WHERE idprodu01 = @p0", 9642)
+            Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E9642', 'PT9642', 9642, @p0, 'OPERACION 9642', 1, '1', 1, 'P96', 1)", molde)
+            Llama(frm, "tstRecargar_Click", frm, EventArgs.Empty)
+            Espera(Function() CType(Campo(frm, "tstRecargar"), ToolStripButton).Enabled)
+            CType(Campo(frm, "rdoProducto"), RadioButton).Checked = True
+            Escribe(frm, "txtDatBuscar", "ESTRUCTURA")
+            filas.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells("cprod").Value) & ":" & Convert.ToString(r.Cells("cmol").Value)))
+        End Using
+        frm.Hide()
+        Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9642")
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Assert.Equal({"PT9642:OP9642", "PT9643:"}, filas.ToArray)
+        BorraSiembra()
+    End Sub
+
+    <Fact>
+    Public Sub OperacionIntegradoraGuardaLosProductosAgregados()
+        AbreEmpresaDemo()
+        SiembraProducto(9644, "PT9644", "PRODUCTO INTEGRADO A")
+        SiembraProducto(9645, "PT9645", "PRODUCTO INTEGRADO B")
+        Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OI9644")
+        Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, codigo_m, estado, proceso, integrador) VALUES ('OI9644', 'INTEGRADORA', 1, 'OI9644', 1, 'P96', 1)")
+        Dim molde As Integer = CInt(Sql("SELECT id_molde FROM moldes WHERE codigo_m = @p0", "OI9644").Rows(0)(0))
+        Sql("DELETE FROM moldeintegrador WHERE id_molde = @p0", molde)
+        Dim frm As New FrmIng18
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            Escribe(frm, "txtBusquedaMolde", "OI9644")
+            Llama(frm, "txtBusquedaMolde_LostFocus", frm, EventArgs.Empty)
+            For Each codigo As String In {"PT9644", "PT9645"}
+                Escribe(frm, "txtBusquedaProductos", codigo)
+                Llama(frm, "txtBusquedaProductos_LostFocus", frm, EventArgs.Empty)
+                Llama(frm, "tsbAgregar_Click", frm, EventArgs.Empty)
+            Next
+            Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+        End Using
+        frm.Hide()
+        Dim dt As DataTable = Sql("SELECT idprodu01 FROM moldeintegrador WHERE id_molde = @p0 ORDER BY idprodu01", molde)
+        Dim integrador As Object = Sql("SELECT integrador FROM moldes WHERE id_molde = @p0", molde).Rows(0)(0)
+        Sql("DELETE FROM moldeintegrador WHERE id_molde = @p0", molde)
+        Sql("DELETE FROM moldes WHERE id_molde = @p0", molde)
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Assert.Equal({9644, 9645}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)
+        ' Con menos de cuatro productos la operación no queda marcada como integradora.
+        Assert.Equal(0, CInt(integrador))
+        BorraSiembra()
+    End Sub
+
+    <Fact>
+    Public Sub MarbetesGuardaElRangoDeLaOrdenElegida()
+        AbreEmpresaDemo()
+        SiembraProducto(9646, "PT9646", "PRODUCTO MARBETE")
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9646)
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir) VALUES ('0', 'O9646', 9646, 1, 9646, 'A', 'OP', '', 'PRODUCTO MARBETE', 100, 0)")
+        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden = @p0", 9646).Rows(0)(0))
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9646)
+        Sql("INSERT INTO seguimiento (cfolio, estado, serie) VALUES (9646, 9646, '')")
+        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9646)
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9646, '9646', 'TERMINADA', 9646)")
+        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Dim frm As New FrmIng21
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            Using EligeEnBusqueda("9646A->OP", avisos)
+                Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+            End Using
+            Escribe(frm, "TxtMarbeteInicio", "101")
+            Escribe(frm, "TxtMarbeteFin", "150")
+            Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+        End Using
+        frm.Hide()
+        Dim pendientes As String = CType(Campo(frm, "txtPendientes"), TextBox).Text
+        Dim rejilla As Integer = CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount
+        Dim dt As DataTable = Sql("SELECT id_prod, marb_ini, marb_fin, marb_total FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9646)
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9646)
+        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9646)
+        Assert.Equal({"Guardado correctamente"}, avisos.ToArray)
+        ' Producir 0: pendiente la cantidad de la orden (100); el rango 101-150 son 50 marbetes.
+        Assert.Equal("100", pendientes)
+        Assert.Equal(9646, CInt(dt.Rows(0)("id_prod")))
+        Assert.Equal(50, CInt(dt.Rows(0)("marb_total")))
+        Assert.Equal(1, rejilla)
+        BorraSiembra()
+    End Sub
+
 End Class

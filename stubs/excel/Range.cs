@@ -203,7 +203,15 @@ namespace Microsoft.Office.Interop.Excel
         public object IndentLevel
         {
             get { return Primera.Style.Alignment.Indent; }
-            set { Estilo.Alignment.Indent = Convert.ToInt32(value); }
+            set
+            {
+                // Excel left-aligns a centred range when it is given an indent; ClosedXML refuses the indent instead.
+                int sangria = Convert.ToInt32(value);
+                var horizontal = Primera.Style.Alignment.Horizontal;
+                if (sangria > 0 && horizontal != XLAlignmentHorizontalValues.Left && horizontal != XLAlignmentHorizontalValues.Right && horizontal != XLAlignmentHorizontalValues.Distributed)
+                    Estilo.Alignment.Horizontal = XLAlignmentHorizontalValues.Left;
+                Estilo.Alignment.Indent = sangria;
+            }
         }
 
         public object ShrinkToFit

@@ -32,6 +32,7 @@ class Traductor
     readonly string _txt;
     readonly List<Edicion> _ediciones = new();
     readonly List<(int, int)> _ordenes = new();          // ORDER BY ranges
+    readonly List<(int, int)> _anidadas = new();         // WITH parts, derived tables and sub-selects
     readonly Dictionary<string, string> _alias = new(StringComparer.OrdinalIgnoreCase);
 
     Traductor(string txt) { _txt = txt; }
@@ -144,6 +145,8 @@ class Traductor
                 Edita(sl, o => Literal(sl.Value)); break;
             case OrderByClause ob:
                 _ordenes.Add((ob.StartOffset, ob.StartOffset + ob.FragmentLength)); break;
+            case CommonTableExpression or QueryDerivedTable or ScalarSubquery:
+                _anidadas.Add((n.StartOffset, n.StartOffset + n.FragmentLength)); break;
             case QuerySpecification qs when qs.TopRowFilter != null:
                 {
                     var top = qs.TopRowFilter;
@@ -159,9 +162,14 @@ class Traductor
                         nombre = cr.MultiPartIdentifier.Identifiers[^1].Value;
                     if (nombre == null && se.Expression is not ColumnReferenceExpression)
                         Edita(se, o => Rinde(se.Expression, o) + " AS \"?column?\"");   // T-SQL leaves it unnamed
+                    // a name given inside a WITH part or sub-select is read by the outer query, whose
+                    // unquoted references PostgreSQL folds to lower case
+                    if (nombre != null && _anidadas.Any(a => se.StartOffset >= a.Item1 && se.StartOffset < a.Item2))
+                        nombre = nombre.ToLowerInvariant();
+                    else if (nombre != null)
+                        _alias[nombre] = nombre;
                     if (nombre != null)
                     {
-                        _alias[nombre] = nombre;
                         Edita(se, o => Rinde(se.Expression, o) + " AS \"" + nombre.Replace("\"", "\"\"") + "\"");
                     }
                     break;

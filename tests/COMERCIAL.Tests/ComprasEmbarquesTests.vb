@@ -178,4 +178,75 @@ Public Class ComprasEmbarquesTests
             BorraOrdenDePrueba()
         End Try
     End Sub
+
+    Private Shared Sub BorraEmbarqueDePrueba()
+        Sql("DELETE FROM mov_embarque WHERE folio=@p0", 9801)
+        Sql("DELETE FROM doc_embarque WHERE Folio=@p0", 9801)
+        Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9801)
+    End Sub
+
+    Private Shared Sub SiembraEmbarque(dia As Date)
+        BorraEmbarqueDePrueba()
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Rabón 9801','RB-9801',2,1)", 9801)
+        Sql("INSERT INTO doc_embarque (Folio,Fecha,Unidad,Elaboro,Instruccio,Estatus) VALUES (@p0,@p1,@p0,'Luis','Andén 1',0)", 9801, dia)
+        Sql("INSERT INTO mov_embarque (folio,empresa,pedido,encabezado,idclien01,crazonso01,pedidocli,cidprodu01,cnombrep01,lote,op,cantidad,formaemp,piezasemp,observacio,movorigen,statusemb,tipoemb,partida,smaquila,cidalmacen,movfinal,identpar) " &
+            "VALUES (@p0,'',9801,'',1,'CLIENTE 9801','OC-9801',1,'PRODUCTO 9801','L9801','',24,'Caja',12,'Frágil',0,0,0,'01',0,1,0,0)", 9801)
+    End Sub
+
+    ' "Liberar" de la hoja de embarque: el folio en pantalla queda con estatus 1 (ya no se cambia).
+    <Fact>
+    Public Sub LiberarHojaDeEmbarqueLaCierra()
+        AbreEmpresaDemo()
+        SiembraEmbarque(New Date(2030, 3, 4))
+        Dim avisos As New List(Of String)
+        Try
+            Dim hoja As New FrmEmb01
+            hoja.txtFolio.Text = "9801"
+            Using t As Timer = CierraAvisos(avisos)   ' "¿Deseas liberar el embarque?…"
+                Llama(hoja, "tstLiberar_Click", hoja, EventArgs.Empty)
+            End Using
+            Assert.Equal(1, CInt(Sql("SELECT Estatus FROM doc_embarque WHERE Folio=@p0", 9801).Rows(0)(0)))
+            Assert.Contains(avisos, Function(a) a.Contains("liberar"))
+        Finally
+            BorraEmbarqueDePrueba()
+        End Try
+    End Sub
+
+    ' Imprimir → Reportes (FrmConfiguraRpt) por fechas: la hoja de embarque sale en libro y PDF.
+    <Fact>
+    Public Sub ReporteDeEmbarquesPorFechaHaceLibroYPdf()
+        AbreEmpresaDemo()
+        Dim dia As New Date(2030, 3, 5)
+        SiembraEmbarque(dia)
+        Dim nombre As String = "HojaEmbarque" & Now.Day & "-" & Now.Month & "-" & Now.Year
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "rpt9801")
+        IO.Directory.CreateDirectory(carpeta)
+        Dim anterior As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = carpeta
+        Try
+            Dim frm As New FrmConfiguraRpt
+            frm.Show()
+            Assert.Contains("9801", CType(Campo(frm, "cmbFolio"), ComboBox).Items.Cast(Of String))
+            CType(Campo(frm, "rdbFecha"), RadioButton).Checked = True
+            CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = dia
+            CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = dia
+            CType(Campo(frm, "cmbTransporte"), ComboBox).Text = "Rabón 9801"
+            Dim avisos As New List(Of String)
+            Using t As Timer = CierraAvisos(avisos)
+                Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.Empty(avisos)
+            Dim libros As String() = IO.Directory.GetFiles(carpeta, "*" & nombre & ".xlsx", IO.SearchOption.AllDirectories)
+            Assert.Equal(1, libros.Length)
+            Assert.Single(IO.Directory.GetFiles(carpeta, "*" & nombre & ".pdf", IO.SearchOption.AllDirectories))
+            Using libro As New ClosedXML.Excel.XLWorkbook(libros(0))
+                Dim hoja = libro.Worksheet("Hoja de Embarque")
+                Assert.NotNull(hoja.Search("PRODUCTO 9801").FirstOrDefault())
+            End Using
+        Finally
+            Environment.CurrentDirectory = anterior
+            IO.Directory.Delete(carpeta, True)
+            BorraEmbarqueDePrueba()
+        End Try
+    End Sub
 End Class

@@ -79,9 +79,10 @@ Partial Public Class FrmGen09
                     "DNL.idtblconce = 2 ", "", 1
                 ).Tables(0)
             Else
+                ' Enmienda: planeaseries también tiene orden, así que STR(orden) era ambiguo: va PP.orden.
                 dtseries = ICLSDevuelveDts.DevuelveDTS(
                     "PS.Ident,PS.Identpp,PS.seccion,M5.CCODIGOPRODUCTO AS codigo,M5.CNOMBREPRODUCTO AS nombre,M8.CRAZONSOCIAL AS cliente,DNL.FECHA AS fecha_manto,RTRIM(LTRIM(PS.padre)) AS padrePP,RTRIM(LTRIM(PS.codigo)) AS codigoPP, " &
-                                "FC.CFECHAEX01 AS fecha_cli,PP.CFECHAEX01 AS fecha_ent,DNL.turno AS turno_manto,CASE WHEN(SERIEDOC='' or SERIEDOC=NULL) THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc+'_'+SERIEDOC)) END as orden_prod," &
+                                "FC.CFECHAEX01 AS fecha_cli,PP.CFECHAEX01 AS fecha_ent,DNL.turno AS turno_manto,CASE WHEN(SERIEDOC='' or SERIEDOC=NULL) THEN LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc+'_'+SERIEDOC)) END as orden_prod," &
                                 "PP.SERIE serie,PS.totalprod as totalprodPP,PP.salida_act,RTRIM(LTRIM(PP.proceso)) AS proceso,PP.PRODUCIR AS total_prod,PP.DURHORAS AS horas,PP.FINICIAL AS fecha_ini,PP.TINICIAL AS t_ini," &
                                 "PP.FFINAL AS fecha_fin,PP.TFINAL AS t_fin,RTRIM(LTRIM(PP.MAQUINA)) AS maquina,RTRIM(LTRIM(PP.MOLDE)) AS molde,PP.RECHUMANO AS rh,'' AS observa, PP.cancel_vir,'' AS intercalado," &
                                 "PS.idprodu01,PS.unidad,PS.cantidad,PS.cantidad_u,PS.producto,PS.mrp,PS.salida_act," &
@@ -218,7 +219,8 @@ Partial Public Class FrmGen09
 
             'Cargamos el control
             Dim bs As New BindingSource
-            bs.DataSource = ordenes
+            ' Enmienda: una lista (la BindingSource de Mono no puede reiniciar la consulta LINQ).
+            bs.DataSource = ordenes.ToList()
             cmbàrdenesProd.DataSource = bs
             Me.cmbàrdenesProd.SelectedValue = ""
 

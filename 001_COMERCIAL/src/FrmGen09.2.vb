@@ -27,6 +27,8 @@ Partial Public Class FrmGen09
 
     Public Sub New()
         InitializeComponent()
+        ' Enmienda: el código usa cmbàrdenesProd (nombre mal codificado) y el diseño crea cmbÓrdenesProd.
+        cmbàrdenesProd = cmbÓrdenesProd
     End Sub
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.

@@ -131,3 +131,17 @@ CREATE VIEW tsql.sys_tables AS
 -- LTRIM/RTRIM of a number work on its text
 CREATE FUNCTION tsql.ltrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
 CREATE FUNCTION tsql.rtrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
+
+-- comparing a date with a string converts the string (data type precedence), as CONVERT without style
+DO $$
+DECLARE o text[]; s text;
+BEGIN
+  FOREACH o SLICE 1 IN ARRAY ARRAY[['=','ig'],['<>','di'],['<','me'],['>','ma'],['<=','mi'],['>=','mai']] LOOP
+    FOREACH s IN ARRAY ARRAY['text','citext'] LOOP
+      EXECUTE format('CREATE FUNCTION tsql.%s_f%s(a timestamp, b %s) RETURNS boolean LANGUAGE sql STABLE AS %L', o[2], s, s, 'SELECT a ' || o[1] || ' tsql.cv_fecha(b::text, 0)');
+      EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = timestamp, RIGHTARG = %s, FUNCTION = tsql.%s_f%s)', o[1], s, o[2], s);
+      EXECUTE format('CREATE FUNCTION tsql.%s_%sf(a %s, b timestamp) RETURNS boolean LANGUAGE sql STABLE AS %L', o[2], s, s, 'SELECT tsql.cv_fecha(a::text, 0) ' || o[1] || ' b');
+      EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = %s, RIGHTARG = timestamp, FUNCTION = tsql.%s_%sf)', o[1], s, o[2], s);
+    END LOOP;
+  END LOOP;
+END $$;

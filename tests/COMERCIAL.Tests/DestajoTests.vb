@@ -110,4 +110,97 @@ Public Class DestajoTests
         Assert.Equal("0,1", CType(Campo(frm, "lblCoordenada"), Label).Text)
         Assert.Equal("", CType(Campo(frm, "lblSelect"), Label).Text)
     End Sub
+
+    ' Contesta Sí al primer MsgBox de pregunta (copia de CostosTests).
+    Private Shared Function ContestaSi(avisos As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
+                                   If f.GetType().Name.Contains("MessageBox") AndAlso si IsNot Nothing Then
+                                       t.Stop()
+                                       Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                       si.PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ' Guardar la etiqueta del cupón productivo (Id 1) escribe los textos de la rejilla en Col1..Col11.
+    <Fact>
+    Public Sub EtiquetaDelCuponProductivoSeGuarda()
+        AbreEmpresaDemo()
+        Dim previa As DataTable = Sql("SELECT * FROM tblEtiqueta WHERE Id = 1")
+        If previa.Rows.Count = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (1, 'Cupón productivo 9840', 110, 51)")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmEti01
+                frm.Show()
+                Llama(frm, "tsmProductivo_Click", frm, EventArgs.Empty)
+                Assert.Equal("1", CType(Campo(frm, "lblTipo"), Label).Text)
+                CType(Campo(frm, "lblCol1"), Label).Text = "Orden de producción"
+                CType(Campo(frm, "lblCol8"), Label).Text = "Piezas"
+                CType(Campo(frm, "nudAncho"), NumericUpDown).Value = 120
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                Assert.Equal({"¿Deseas guardar los cambios relizados?"}, avisos)
+            End Using
+            Dim dt As DataTable = Sql("SELECT Col1, Col8, Ancho FROM tblEtiqueta WHERE Id = 1")
+            Assert.Equal("Orden de producción", dt.Rows(0)("Col1").ToString)
+            Assert.Equal("Piezas", dt.Rows(0)("Col8").ToString)
+            Assert.Equal(120, CInt(dt.Rows(0)("Ancho")))
+        Finally
+            If previa.Rows.Count = 0 Then Sql("DELETE FROM tblEtiqueta WHERE Id = 1")
+        End Try
+    End Sub
+
+    ' Nómina por operario (FrmRptDsj01 como la abre el menú): un cupón de 10 piezas a 2.5 capturado
+    ' por el operario da un renglón con 10 unidades y 25 de pago, y el libro se llena sin error.
+    <Fact>
+    Public Sub NominaPorOperarioSumaPiezasPorCostoDeLaActividad()
+        AbreEmpresaDemo()
+        BorraNomina()
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper) VALUES (9841, '9841', 'Operario 9841')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act) VALUES (9842, 'ACT9842', 'Rebabeo', 2.5, 3, 1)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, proceso) VALUES (9843, 'M9843', 'Molde 9843', 'INY')")
+        Sql("INSERT INTO tblasignacion (idasig, idmolde, idactivida, secuencia, costo, idprodu01) VALUES (9844, 9843, 9842, 1, 2.5, 1)")
+        Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9845, '0', 'C9845', 9845, 'A01', 'OP', '', 1)")
+        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon) VALUES (9846, 9845, 1, 9842, 10, 1)")
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, cupones, fecha, fechatra, horacap) VALUES (9847, 9847, 9841, 9846, @p0, @p0, '10:00')", New Date(2030, 3, 5))
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj01
+                frm.Show()
+                ' Al abrir, incidencia no es 0 y Aceptar se niega hasta que se escoge un rango o se
+                ' quita un filtro: se marca, se quita y se vuelve a marcar el de operario.
+                Dim porOperario As CheckBox = CType(Campo(frm, "chkOperario"), CheckBox)
+                porOperario.Checked = True : porOperario.Checked = False : porOperario.Checked = True
+                CType(Campo(frm, "txtOperarioIni"), TextBox).Text = "9841"
+                CType(Campo(frm, "txtOperarioIniId"), TextBox).Text = "9841"
+                CType(Campo(frm, "txtOperarioFin"), TextBox).Text = "9841"
+                CType(Campo(frm, "txtOperarioFinId"), TextBox).Text = "9841"
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                Dim grid As DataGridView = CType(Campo(frm, "DgvReporte"), DataGridView)
+                Assert.Empty(avisos)
+                Assert.Equal(1, grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                Assert.Equal("9845A01->OP", grid.Item(5, 0).Value.ToString)
+                Assert.Equal(10.0, CDbl(grid.Item(6, 0).Value))
+                Assert.Equal(25.0, CDbl(grid.Item(8, 0).Value))
+            End Using
+        Finally
+            BorraNomina()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraNomina()
+        Sql("DELETE FROM tblcapturaoper WHERE ident = 9847")
+        Sql("DELETE FROM tblcupones WHERE id = 9846")
+        Sql("DELETE FROM planea_produccion WHERE ident = 9845")
+        Sql("DELETE FROM tblasignacion WHERE idasig = 9844")
+        Sql("DELETE FROM moldes WHERE id_molde = 9843")
+        Sql("DELETE FROM tblactividades WHERE idactivid = 9842")
+        Sql("DELETE FROM tbloperarios WHERE idoperario = 9841")
+    End Sub
 End Class

@@ -541,6 +541,10 @@ Partial Public Class ClsFuncionesSDK
                         Next
                     End If
 
+                    ' Enmienda: los costos de producción (tblmovcostos) y el enlace con la planeación (tblplaneamov) leen columnas de las
+                    ' rejillas de producción; una factura de venta (tipo 4, FrmVts07) no las tiene: su "codigo" es el código del producto
+                    ' Enmienda: tampoco en rejillas sin esas columnas (FrmAlm05: DgvSalidas/DgvEntradas no tienen Orden ni Codigo2Auto).
+                    If tipoDoc <> "4" AndAlso DgvMovimiento.Columns.Contains("Orden") Then
                     If DgvMovimiento.ColumnCount >= 3 Then
                         Dim exi As Integer
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -595,6 +599,7 @@ Partial Public Class ClsFuncionesSDK
 
                     If iclsDevuelveDts.DevuelveValor("id", "tblplaneamov", "where idplanea=" & DgvMovimiento.Rows.Item(i).Cells("Codigo").Value & " and idmovim=" & IdMovimiento, "I") = 0 Then
                         iClsManttoTablas.operacion("INSERT INTO tblplaneamov(idmovim,idplanea) values(" & IdMovimiento & "," & DgvMovimiento.Rows.Item(i).Cells("Codigo").Value & ")")
+                    End If
                     End If
 
                     If ponFolio = 0 Then

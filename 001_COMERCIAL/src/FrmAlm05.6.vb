@@ -73,10 +73,11 @@ Partial Public Class FrmAlm05
 
                         'Por cada componente que se va recorriendo se llena nuevamente de nuevo 
                         'las existencias en algunos casos, verifica si tiene alguno sustituto
-                        Dim ident As String = iclsDevuelveDts.DevuelveValor("codigo", "planea_produccion", "WHERE ident=" & dgvComponente.Item("HIdent", f).Value, "S")
+                        ' Enmienda: las columnas HIdent/codigoprod/componente son en el diseñador ident, cCodigo y Componente.
+                        Dim ident As String = iclsDevuelveDts.DevuelveValor("codigo", "planea_produccion", "WHERE ident=" & dgvComponente.Item("DataGridViewTextBoxColumn36", f).Value, "S")
 
                         'Checa que esta columna tenga el valor de Requerido en lugar de Total producir
-                        dgvExistencias.Rows.Add("", dgvComponente.Item("codigoprod", f).Value & "-->" & dgvComponente.Item("componente", f).Value)
+                        dgvExistencias.Rows.Add("", dgvComponente.Item("cCodigo", f).Value & "-->" & dgvComponente.Item("DataGridViewTextBoxColumn31", f).Value)
 
                         ' The configuration flag picks the requirement column: pp.cantidad when
                         ' false, pp.totalprod when true. A value CBool cannot read raises an

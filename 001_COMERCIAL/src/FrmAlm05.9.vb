@@ -11,11 +11,12 @@ Partial Public Class FrmAlm05
             Dim fechamovs As Date = dtpfechaMov.Value
             tipoMovimiento = "Entrada" 'Pasamos el tipo de movimiento a una variable global
             CodConc = Trim(CodConc)
-            iclsFuncionesSDK.guardarTransaccion(fechamovs.ToString("dd/MM/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 0, 1, "", 0, 0, tipoMovimiento, "PT", 0, "")
+            ' Enmienda: bBanAuto 1 aquí y en documentoAltonivel, DgvEntradas tiene las columnas "Auto" (CodigoAuto, CantAuto...).
+            iclsFuncionesSDK.guardarTransaccion(fechamovs.ToString("dd/MM/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 0, 1, "", 0, 0, tipoMovimiento, "PT", 1, "")
             iIdOrden = iclsDevuelveDts.DevuelveValor("TOP 1 iddocto", "transacciodocto", "ORDER BY iddocto desc", "S").Trim()
 
             iclsFuncionesSDK.iniciaSDK()
-            iFolioDocto = iclsFuncionesSDK.documentoAltonivel(fechamovs.ToString("MM/dd/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 0, 1, "", 0, 0, iIdOrden, 0, "", 0, Tipo_Docto.Traslado, 1)
+            iFolioDocto = iclsFuncionesSDK.documentoAltonivel(fechamovs.ToString("MM/dd/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 0, 1, "", 0, 0, iIdOrden, 1, "", 0, Tipo_Docto.Traslado, 1)
 
             iclsFuncionesSDK.terminaSDK()
 

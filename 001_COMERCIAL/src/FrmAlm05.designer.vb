@@ -1013,7 +1013,8 @@ Me.cant.Width = 70
 '
 Me.Column4S.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
 Me.Column4S.HeaderText = "Id Externo"
-Me.Column4S.Name = "Column4S"
+' Enmienda: Column4, cobserv1, Costo y cobserv1Auto son los nombres que leen guardarTransaccion/documentoAltonivel (Mono distingue mayúsculas).
+Me.Column4S.Name = "Column4"
 Me.Column4S.ReadOnly = True
 '
 'Column5
@@ -1071,7 +1072,7 @@ Me.cReserv2.ReadOnly = True
 'cObserv1
 '
 Me.cObserv1.HeaderText = "Observaciones"
-Me.cObserv1.Name = "cObserv1"
+Me.cObserv1.Name = "cobserv1"
 Me.cObserv1.ReadOnly = True
 '
 'DgvEntradas
@@ -1206,7 +1207,7 @@ Me.Cproceso.ReadOnly = True
 'cCosto
 '
 Me.cCosto.HeaderText = "Costo"
-Me.cCosto.Name = "cCosto"
+Me.cCosto.Name = "Costo"
 Me.cCosto.ReadOnly = True
 '
 'cCostoMP
@@ -1224,7 +1225,7 @@ Me.cCostoServ.ReadOnly = True
 'cObserv1Auto
 '
 Me.cObserv1Auto.HeaderText = "Observaciones"
-Me.cObserv1Auto.Name = "cObserv1Auto"
+Me.cObserv1Auto.Name = "cobserv1Auto"
 Me.cObserv1Auto.ReadOnly = True
 '
 'Column4

@@ -181,4 +181,90 @@ Public Class AlmacenTests
             Assert.Equal(".000", frm.txtELote.Text)
         End Using
     End Sub
+
+    ' Orden 9440 (folio vacío, "9440->OP"): producto terminado PT001 (5, proceso P94) y su materia
+    ' prima MP001 (2 por pieza); conceptos del usuario 9440: entrada 1 al almacén 2, salida 2 del 1.
+    Private Shared Sub SiembraOrdenAutomatica()
+        BorraOrdenAutomatica()
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, 5, 1}, New Object() {"PT001", "MP001", 2, 3, 10, 2}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, cantidad_u, totalprod, proceso, cnombrep01, estado, movdestino, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, subgrupo, sufijo) " &
+                "VALUES (9440, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', @p4, @p5, @p4, 'P94', @p1, 0, 0, 0, 0, 0, 0, 0, 0, 1)", renglon)
+        Next
+        Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P94', 'PROCESO 94', 3600, 0, 0, 0, 0, 0, 0, 1)")
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9440, '1,2', 1005), (9440, '2,1', 1006)")
+        Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (46, 101, 0, 0), (81, 106, 0, 0), (42, 102, 0, 1)")
+    End Sub
+
+    Private Shared Sub BorraOrdenAutomatica()
+        Sql("DELETE FROM planea_produccion WHERE orden=9440 AND tipodoc='OP'")
+        Sql("DELETE FROM procesos WHERE clave='P94'")
+        Sql("DELETE FROM tblconceptostk WHERE ident=9440")
+        Sql("DELETE FROM tblconfiguraciontk WHERE (ident=46 AND ctipodoc=101) OR (ident=81 AND ctipodoc=106) OR (ident=42 AND ctipodoc=102)")
+    End Sub
+
+    ' En la búsqueda F3 elige el renglón del código, como el usuario.
+    Private Shared Function EligeEnBusqueda(codigo As String, avisos As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f As FrmGen002_Busquedas = Application.OpenForms.OfType(Of FrmGen002_Busquedas)().FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               t.Stop()
+                               Dim grid As DataGridView = CType(Campo(f, "ContieneDat"), DataGridView)
+                               Dim fila = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(0).Value).Trim = codigo)
+                               If fila Is Nothing Then
+                                   avisos.Add("búsqueda sin " & codigo & ": " & grid.Rows.Count & " renglones")
+                                   f.Close()
+                                   Exit Sub
+                               End If
+                               grid.CurrentCell = fila.Cells(0)
+                               Llama(f, "SeleccionaRegistro")
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ' Trabajo: FrmAlm05 Movimientos en automático. Se elige la orden y Gen. Mov asienta en el SDK
+    ' el consumo de su materia prima y la entrega del producto terminado.
+    <Fact>
+    Public Sub MovimientosEnAutomaticoAsientanConsumoYEntrega()
+        AbreEmpresaDemo()
+        SiembraOrdenAutomatica()
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9440"
+        Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
+        Dim avisos As New List(Of String)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm05
+                frm.Show()
+                ' Load y Gen. Mov recargan las órdenes en segundo plano (bkwMovAlmacen).
+                Dim espera = Sub()
+                                 Dim limite As Date = Now.AddSeconds(20)
+                                 While frm.bkwMovAlmacen.IsBusy AndAlso Now < limite
+                                     Application.DoEvents()
+                                 End While
+                             End Sub
+                espera()
+                Assert.Equal("ALMACEN GENERAL", frm.txtAlmSal.Text)
+                Using EligeEnBusqueda("9440->OP", avisos)
+                    Llama(frm, "btnOrdProd_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
+                Assert.Equal(1, frm.dgvComponente.RowCount)
+                Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
+                espera()
+            End Using
+            Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                           "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY D.CIDCONCEPTODOCUMENTO DESC", ultimo)
+            Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
+            Assert.Equal({"2|MP001|1|10", "1|PT001|2|5"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
+            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
+            BorraOrdenAutomatica()
+        End Try
+    End Sub
 End Class

@@ -456,7 +456,7 @@ namespace Microsoft.Office.Interop.Excel
 
         internal static XLBorderStyleValues Linea(object estilo, XlBorderWeight grosor)
         {
-            if (estilo != null && !(estilo is DBNull))
+            if (estilo != null && !(estilo is DBNull) && !(estilo is System.Reflection.Missing)) // Type.Missing: the default line
             {
                 int e = Convert.ToInt32(estilo);
                 if (e == (int)XlLineStyle.xlLineStyleNone) return XLBorderStyleValues.None;

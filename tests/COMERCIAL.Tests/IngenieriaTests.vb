@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports Xunit
 Imports COMERCIAL
 
@@ -501,6 +501,196 @@ Public Class IngenieriaTests
         Assert.Equal(50, CInt(dt.Rows(0)("marb_total")))
         Assert.Equal(1, rejilla)
         BorraSiembra()
+    End Sub
+
+    ' Orden 9670A->OP de PT9670 (proceso P97) con su materia MP9671 y dos movimientos del
+    ' anfitrión marcados con el folio de la orden; el del terminado lleva lote en tblMovExt.
+    Private Shared Sub SiembraOrden9670()
+        SiembraProducto(9670, "PT9670", "PRODUCTO KARDEX")
+        SiembraProducto(9671, "MP9671", "MATERIA KARDEX")
+        BorraOrden9670()
+        Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P97', 'PROCESO 97', 3600, 0, 0, 0, 0, 0, 0, 1)")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir, proceso, grupo, subgrupo) VALUES ('0', 'O9670', 9670, 1, 9670, 'A', 'OP', '', 'PRODUCTO KARDEX', 10, 10, 'P97', 0, 0)")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir, proceso, grupo, subgrupo) VALUES ('O9670', 'MP9671', 9671, 3, 9670, 'A', 'OP', '', 'MATERIA KARDEX', 20, 0, 'P97', 0, 0)")
+        For Each m As Integer() In {New Integer() {9670, 9670, 10}, New Integer() {9671, 9671, 20}}
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CNETO, CCOSTOCAPTURADO, CTEXTOEXTRA1, CFECHA) VALUES (@p0, 0, @p1, 1, @p2, @p2 * 3, 3, '9670A->OP', @p3)", m(0), m(1), m(2), New Date(2026, 3, 5))
+        Next
+        Sql("INSERT INTO tblMovExt (ciddocumen, cidmovimie, loteop, loteprod, lotecom) VALUES (0, 9670, '', 'L9670', 'C9670')")
+    End Sub
+
+    Private Shared Sub BorraOrden9670()
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9670)
+        Sql("DELETE FROM procesos WHERE clave = @p0", "P97")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9670, 9671)")
+        Sql("DELETE FROM tblMovExt WHERE cidmovimie IN (9670, 9671)")
+    End Sub
+
+    ' El libro más reciente que el sustituto de Excel dejó en la carpeta temporal.
+    Private Shared Function UltimoLibro(desde As Date) As String
+        Return IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) IO.File.GetLastWriteTime(f) >= desde).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).LastOrDefault()
+    End Function
+
+    <Fact>
+    Public Sub KardexGlobalDeLaOrdenMuestraSusMovimientosYHaceLibro()
+        AbreEmpresaDemo()
+        SiembraOrden9670()
+        ' Como la opción M75008 del menú (Reportes > Reporte Kárdex Global): la forma por su nombre.
+        Dim frm As Form = FrmPrincipal.AbreForma("FrmRptIng22")
+        Dim avisos As New List(Of String)
+        Dim inicio As Date = Now.AddSeconds(-1)
+        Dim filas As New List(Of String)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            CType(Campo(frm, "chkFolioOP"), CheckBox).Checked = True
+            Using EligeEnBusqueda("9670A->OP", avisos)
+                Llama(frm, "btnFolioIni_Click", frm, EventArgs.Empty)
+            End Using
+            Using EligeEnBusqueda("9670A->OP", avisos)
+                Llama(frm, "btnFolioFin_Click", frm, EventArgs.Empty)
+            End Using
+            Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+            Dim rejilla As DataGridView = CType(Campo(frm, "dgvReporte"), DataGridView)
+            filas.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(";", Enumerable.Range(4, 10).Select(Function(c) Convert.ToString(r.Cells(c).Value)))))
+        End Using
+        frm.Hide()
+        BorraOrden9670()
+        BorraSiembra()
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & " || " & String.Join(" / ", filas))
+        Assert.Equal(2, filas.Count)
+        Dim libro As String = UltimoLibro(inicio)
+        Assert.NotNull(libro)
+        Using xl As New ClosedXML.Excel.XLWorkbook(libro)
+            Dim celdas = xl.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+            Assert.Contains("Reporte Kárdex Global", celdas)
+            Assert.Contains("L9670", celdas)
+            Assert.Contains("MP9671", celdas)
+        End Using
+    End Sub
+
+    ' Orden terminada (seguimiento en estado 9672+) de un producto, con una materia debajo.
+    Private Shared Sub SiembraOrdenTerminada(orden As Integer)
+        SiembraProducto(orden, "PT" & orden, "PRODUCTO SEGUIDO")
+        SiembraProducto(orden + 1, "MP" & orden, "MATERIA SEGUIDA")
+        BorraOrdenTerminada(orden)
+        Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P97', 'PROCESO 97', 3600, 0, 0, 0, 0, 0, 0, 1)")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, cnombrep01, cantidad, producir, proceso, bactiva, sufijo, ent_prod, salida_act, cantidad_u) VALUES ('0', 'O' || @p0, @p0, 1, @p0, 'A', 'OP', '', '1', 'PRODUCTO SEGUIDO', 10, 0, 'P97', 0, 1, 5, 0, 1)", orden)
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, cnombrep01, cantidad, producir, proceso, bactiva, sufijo, ent_prod, salida_act, cantidad_u) VALUES ('O' || @p0, 'MP' || @p0, @p1, 3, @p0, 'A', 'OP', '', '1', 'MATERIA SEGUIDA', 20, 0, 'P97', 0, 2, 0, 0, 2)", orden, orden + 1)
+        Sql("INSERT INTO seguimiento (cfolio, estado, serie, tipodoc) VALUES (@p0, @p0, '', 'OP')", orden)
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (@p0, 'T', 'TERMINADA', @p0)", orden)
+    End Sub
+
+    Private Shared Sub BorraOrdenTerminada(orden As Integer)
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", orden)
+        Sql("DELETE FROM procesos WHERE clave = @p0", "P97")
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", orden)
+        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", orden)
+    End Sub
+
+    ' Elige el renglón de la rejilla cuyo texto de la columna 0 empieza con el dado.
+    Private Shared Sub Elige(rejilla As DataGridView, texto As String)
+        rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells(0).Value).Trim.StartsWith(texto)).Cells(0)
+    End Sub
+
+    <Fact>
+    Public Sub MarbetesPorOrdenEnSeleccionLibreHaceLibroConRangosYTotales()
+        AbreEmpresaDemo()
+        SiembraOrdenTerminada(9672)
+        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden = @p0 AND padre = '0'", 9672).Rows(0)(0))
+        Sql("INSERT INTO tblmarbetes (id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, 9672, 1, 40, 40, 'CAJA')", ident)
+        Dim frm As New FrmRptIng21
+        Dim avisos As New List(Of String)
+        Dim inicio As Date = Now.AddSeconds(-1)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            Dim libre As RadioButton = CType(Campo(frm, "rdbLibre"), RadioButton)
+            libre.Checked = True
+            Llama(frm, "rdbLibre_Click", libre, EventArgs.Empty)
+            Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9672A->OP")
+            Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+        End Using
+        frm.Hide()
+        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        BorraOrdenTerminada(9672)
+        BorraSiembra()
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Using xl As New ClosedXML.Excel.XLWorkbook(UltimoLibro(inicio))
+            Dim celdas = xl.Worksheets.SelectMany(Function(h) h.CellsUsed()).Select(Function(c) c.GetString().Trim).ToList()
+            Assert.Contains("9672A->OP", celdas)
+            Assert.Contains("PT9672", celdas)
+            Assert.Contains("CAJA", celdas)
+            Assert.Contains("40", celdas)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SeguimientoDeLaOrdenElegidaSaleEnLibroYPdf()
+        AbreEmpresaDemo()
+        SiembraOrdenTerminada(9674)
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "rpt9674")
+        IO.Directory.CreateDirectory(carpeta)
+        Dim anterior As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = carpeta
+        Dim avisos As New List(Of String)
+        Dim frm As New FrmRptIng24
+        Try
+            ' Al abrirse, la lista final filtra p.ident >= la orden del primer folio (Value lleva la
+            ' orden): puede quedar vacía y avisar; ese aviso no cuenta aquí.
+            Using CierraAvisos(New List(Of String))
+                frm.Show()
+            End Using
+            Using CierraAvisos(avisos)
+                Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9674")
+                Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+            End Using
+            frm.Hide()
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim libros As String() = IO.Directory.GetFiles(carpeta, "OrdenSeguimiento*.xlsx", IO.SearchOption.AllDirectories)
+            Assert.Single(libros)
+            Assert.Single(IO.Directory.GetFiles(carpeta, "OrdenSeguimiento*.pdf", IO.SearchOption.AllDirectories))
+            Using xl As New ClosedXML.Excel.XLWorkbook(libros(0))
+                Dim celdas = xl.Worksheets.SelectMany(Function(h) h.CellsUsed()).Select(Function(c) c.GetString().Trim).ToList()
+                ' Una hoja por orden; el renglón de la OP lleva su producto y descripción.
+                Assert.Equal("9674A->OP", xl.Worksheets.First(Function(h) h.Name.StartsWith("9674")).Name)
+                Assert.Contains("PT9674", celdas)
+                Assert.Contains("PRODUCTO SEGUIDO", celdas)
+            End Using
+        Finally
+            Environment.CurrentDirectory = anterior
+            IO.Directory.Delete(carpeta, True)
+            BorraOrdenTerminada(9674)
+            BorraSiembra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KardexPorLoteDeProduccionTraeSoloLaOrdenDelLote()
+        AbreEmpresaDemo()
+        SiembraOrden9670()
+        Dim frm As New FrmRptIng22
+        Dim avisos As New List(Of String)
+        Dim folios As New List(Of String)
+        Using CierraAvisos(avisos)
+            frm.Show()
+            CType(Campo(frm, "chkLoteProd"), CheckBox).Checked = True
+            Using EligeEnBusqueda("L9670", avisos)
+                Llama(frm, "btnLoteProdIni_Click", frm, EventArgs.Empty)
+            End Using
+            Using EligeEnBusqueda("L9670", avisos)
+                Llama(frm, "btnLoteProdFin_Click", frm, EventArgs.Empty)
+            End Using
+            Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+            Dim rejilla As DataGridView = CType(Campo(frm, "dgvReporte"), DataGridView)
+            folios.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(4).Value)))
+        End Using
+        frm.Hide()
+        BorraOrden9670()
+        BorraSiembra()
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        ' El lote L9670 sólo está en un movimiento de la orden 9670A: salen sus dos movimientos.
+        Assert.Equal({"9670A->OP", "9670A->OP"}, folios.ToArray)
     End Sub
 
 End Class

@@ -203,4 +203,77 @@ Public Class DestajoTests
         Sql("DELETE FROM tblactividades WHERE idactivid = 9842")
         Sql("DELETE FROM tbloperarios WHERE idoperario = 9841")
     End Sub
+
+    ' Nómina diaria (FrmRptDsj03): sin filtro de operario ni de proceso Aceptar (thrReporte, lo que
+    ' corre su hilo) avisa y no toca las rejillas. Con filtro el reporte no llega al final: la
+    ' rejilla tiene 21 columnas y ponerEncabezado/ponerCantidad recorren 31 días.
+    <Fact>
+    Public Sub NominaDiariaSinFiltroAvisa()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj03
+            frm.Show()
+            Dim resumen As DataGridView = CType(Campo(frm, "dgvReporteResumen"), DataGridView)
+            resumen.Rows.Add("9851")
+            Llama(frm, "thrReporte")
+            Assert.Contains("No se ha selecionado ningún filtro", avisos)
+            Assert.Equal("9851", resumen.Item(0, 0).Value)
+        End Using
+    End Sub
+
+    ' Eficiencias y pago (FrmRpDsj07) por fechas con detalle por día: 10 piezas de 3 minutos a 2.5
+    ' en una jornada de 480 - 60 minutos dan 30 minutos productivos, 7.14% y 75 de pago, en el
+    ' libro que deja la exportación.
+    <Fact>
+    Public Sub EficienciaYPagoDelOperarioSalenEnElLibro()
+        AbreEmpresaDemo()
+        BorraEficiencias()
+        Dim dia As New Date(2020, 3, 3)   ' martes
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9861, 'P9861', 'Ensamble 9861')")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9862, '9862', 'Operario 9862', 9861)")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act) VALUES (9863, 'ACT9863', 'Armado', 2.5, 3, 1)")
+        Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9864, '0', 'C9864', 9864, 'A01', 'OP', '', 1)")
+        Sql("INSERT INTO transacciodocto (iddocto, folio, concep, muestra) VALUES (9865, 9864, 'OP', 0)")
+        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon, min_ci) VALUES (9866, 9864, 1, 9863, 10, 1, 0)")
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9867, 9867, 9862, 9863, 9866, @p0, @p0, '10:00', 0, 2.5, 3, 480, 60)", dia)
+        ' Sin semanas del año en curso la forma no carga los rangos.
+        Dim sinSemana As Boolean = Sql("SELECT id FROM tblcalendario WHERE anio=@p0", Now.Year).Rows.Count = 0
+        If sinSemana Then Sql("INSERT INTO tblcalendario (id, numsemana, diaini, diafin, anio) VALUES (9868, 1, @p0, @p1, @p2)", New Date(Now.Year, 1, 1), New Date(Now.Year, 1, 7), Now.Year)
+        Dim sinFactor As Boolean = Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=662 AND ident=70").Rows.Count = 0
+        If sinFactor Then Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (70,20,'MUESTRA',0,662)")
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
+        Dim antes As Date = Now
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRpDsj07
+                frm.Show()
+                CType(Campo(frm, "rdbFecha"), RadioButton).Checked = True
+                CType(Campo(frm, "dtpFechaI"), DateTimePicker).Value = dia.AddDays(-1)
+                CType(Campo(frm, "dtpFechaF"), DateTimePicker).Value = dia.AddDays(5)
+                CType(Campo(frm, "chkFirma"), CheckBox).Checked = True
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.Empty(avisos)
+            ' La exportación guarda el libro en la carpeta temporal (LibroN.xlsx); otras pruebas también.
+            Dim renglones = From f In IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx")
+                            Where IO.File.GetLastWriteTime(f) >= antes.AddSeconds(-1)
+                            From c In New ClosedXML.Excel.XLWorkbook(f).Worksheet(1).Search("Operario 9862")
+                            Select c.WorksheetRow().CellsUsed().Select(Function(x) x.GetString()).ToArray()
+            Assert.Equal({"9862", "Operario 9862", "Ensamble 9861", "7.14%", "420", "30", "0", "75", "0", "0", "0", "0", "0", "75"}, renglones.Single())
+        Finally
+            If sinSemana Then Sql("DELETE FROM tblcalendario WHERE id = 9868")
+            If sinFactor Then Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc=662 AND ident=70")
+            BorraEficiencias()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraEficiencias()
+        Sql("DELETE FROM tblcapturaoper WHERE ident = 9867")
+        Sql("DELETE FROM tblcupones WHERE id = 9866")
+        Sql("DELETE FROM transacciodocto WHERE iddocto = 9865")
+        Sql("DELETE FROM planea_produccion WHERE ident = 9864")
+        Sql("DELETE FROM tblactividades WHERE idactivid = 9863")
+        Sql("DELETE FROM tbloperarios WHERE idoperario = 9862")
+        Sql("DELETE FROM procesos WHERE id_pross = 9861")
+    End Sub
 End Class

@@ -616,7 +616,8 @@ Partial Public Class ClsFuncionesSDK
                             Else
                                 costoDev = iclsDevuelveDts.DevuelveValor("ccostocapturado", "admmovimientos", "where cidmovimiento=" & IdMovimiento, "S")
                             End If
-                            iClsManttoTablas.operacion("INSERT INTO tblmovcostos(ordprod,costo,idprodu01,iddocto,cantidad,idmovim,fecha,concepto,tipo)values('" & TextoSql(DgvMovimiento.Rows.Item(i).Cells("Orden").Value) & "'," & costoDev & ",0," & IdDocumento & "," & aunidades & "," & IdMovimiento & ",'" & TextoSql(fecha) & "','" & TextoSql(CodConcepto) & "','DV')")
+                            ' Enmienda: sin columna Orden (FrmAlm07) la orden de la devolución es Column5 (prodProp).
+                            iClsManttoTablas.operacion("INSERT INTO tblmovcostos(ordprod,costo,idprodu01,iddocto,cantidad,idmovim,fecha,concepto,tipo)values('" & TextoSql(If(DgvMovimiento.Columns.Contains("Orden"), DgvMovimiento.Rows.Item(i).Cells("Orden").Value, prodProp)) & "'," & costoDev & ",0," & IdDocumento & "," & aunidades & "," & IdMovimiento & ",'" & TextoSql(fecha) & "','" & TextoSql(CodConcepto) & "','DV')")
                         End If
                     End If
                     idMovimientos(i) = IdMovimiento
@@ -674,7 +675,8 @@ Partial Public Class ClsFuncionesSDK
                         Else
                             Dim AlmacenT As String, at As String
                             If MovAlmacen = 1 Then
-                                AlmacenT = Trim(DgvMovimiento.Rows.Item(xr).Cells("columna10").Value)
+                                ' Enmienda: ninguna rejilla tiene "columna10" (FrmAlm07 pasa MovAlmacen 1): sin ella el texto va vacío.
+                                AlmacenT = If(DgvMovimiento.Columns.Contains("columna10"), Trim(DgvMovimiento.Rows.Item(xr).Cells("columna10").Value), "")
                                 If ponFolio = 1 Then
                                     at = Trim(DgvMovimiento.Rows.Item(xr).Cells("Column4").Value)
                                 End If

@@ -47,7 +47,7 @@ Partial Public Class FrmAlm06
         codigo = ColTexto("codigo", "Código") : descrip = ColTexto("descrip", "Producto") : cant = ColTexto("cant", "Cantidad")
         Column4 = ColTexto("Column4", "Id Externo") : Column5 = ColTexto("Column5", "Ord. Prod.") : Column6 = ColTexto("Column6", "IdProd")
         Column18 = ColTexto("Column18", "idUnidad") : almacen = ColTexto("almacen", "idAlm") : Column23 = ColTexto("Column23", "Ord. Prod.")
-        ctipo = ColTexto("ctipo", "Tipo") : cseries = ColTexto("cseries", "Series") : cReserv2 = ColTexto("cReserv2", "Reservado") : cObserv1 = ColTexto("cObserv1", "Observaciones")
+        ctipo = ColTexto("ctipo", "Tipo") : cseries = ColTexto("cseries", "Series") : cReserv2 = ColTexto("cReserv2", "Reservado") : cObserv1 = ColTexto("cobserv1", "Observaciones")
         DataGridViewTextBoxColumn1 = ColTexto("DataGridViewTextBoxColumn1", "Código") : DataGridViewTextBoxColumn2 = ColTexto("DataGridViewTextBoxColumn2", "Materia prima")
         cAlmacen = New DataGridViewComboBoxColumn With {.Name = "cAlmacen", .HeaderText = "Almacén"}
         cExisten = ColTexto("cExisten", "Existencia") : DataGridViewTextBoxColumn3 = ColTexto("DataGridViewTextBoxColumn3", "Cantidad")
@@ -102,6 +102,7 @@ Partial Public Class FrmAlm06
         grbProrra.Controls.AddRange(New Control() {Panel12, dgvDistribucion, Panel2, dgvTotales, GroupBox1})
         UbicaCtl(grbProrra, "grbProrra", 5, 80, 1230, 450, "Prorrateo")
 
+        ' Enmienda: guardarTransaccion lee la celda "cobserv1" (Mono distingue mayúsculas).
         'DgvEntradas: renglones que se mandan a guardarTransaccion / documentoAltonivel (no se muestra)
         ArmaGrid(DgvEntradas, "DgvEntradas", 5, 535, 1230, 60, codigo, descrip, cant, Column4, Column5, Column6, Column18, almacen, Column23, ctipo, cseries, cReserv2, cObserv1)
         DgvEntradas.Visible = False

@@ -25,9 +25,10 @@ Partial Public Class FrmAlm06
                                                               "planea_produccion PP INNER JOIN mgw10005 M5 on PP.idprodu01=M5.cidprodu01",
                                                               "WHERE BETWEEN(orden," & foliini & "," & folifin & ") and  BETWEEN(seccion,3,6) group by CCODIGOP01,M5.CNOMBREP01,cidprodu01").Tables(0)
                 Else
-                    cadMP = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto",
+                    ' Enmienda: planea_produccion también tiene ccodigoproducto: se califica con M5 (aquí y abajo en este archivo).
+                    cadMP = iclsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto",
                                                          "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
-                                                         "where orden between " & foliini & " and " & folifin & " and seccion between 3 and 6 and M5.CCONTROLEXISTENCIA in (1,9, 17,3,25) group by CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
+                                                         "where orden between " & foliini & " and " & folifin & " and seccion between 3 and 6 and M5.CCONTROLEXISTENCIA in (1,9, 17,3,25) group by M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
                 End If
             ElseIf rdbFecha.Checked = True Then
 
@@ -46,13 +47,13 @@ Partial Public Class FrmAlm06
                                                               "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden inner join mgw10005 M5 on PP.idprodu01=M5.CIDPRODU01",
                                                               "where seccion between 3 and 6 and CONVERT(date,fecha,103) between '" & pfecha.ToString("yyyy/MM/dd") & "' and '" & ufecha.ToString("yyyy/MM/dd") & "' and PP.tipodoc='OP' and concep='OP' group by ccodigop01,cnombrep01,cidprodu01").Tables(0)
                 Else
-                    cadMP = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,cidproducto cidprodu01",
+                    cadMP = iclsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,cidproducto cidprodu01",
                                                           "planea_produccion PP inner join admDocumentos M8 on PP.orden=M8.CFOLIO inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
-                                                          "where seccion between 3 and 6 and M8.cfecha between '" & pfecha.ToString("yyyyMMdd") & "' and '" & ufecha.ToString("yyyyMMdd") & "' and M8.CIDDOCUMENTODE=2 and PP.tipodoc='P' group by CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
+                                                          "where seccion between 3 and 6 and M8.cfecha between '" & pfecha.ToString("yyyyMMdd") & "' and '" & ufecha.ToString("yyyyMMdd") & "' and M8.CIDDOCUMENTODE=2 and PP.tipodoc='P' group by M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
 
-                    cadOP = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,cidproducto cidprodu01",
+                    cadOP = iclsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,cidproducto cidprodu01",
                                                         "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden inner join admproductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
-                                                         "where seccion between 3 and 6 and CONVERT(date,fecha,103) between '" & pfecha.ToString("yyyyMMdd") & "' and '" & ufecha.ToString("yyyyMMdd") & "' and PP.tipodoc='OP' and concep='OP' group by CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
+                                                         "where seccion between 3 and 6 and CONVERT(date,fecha,103) between '" & pfecha.ToString("yyyyMMdd") & "' and '" & ufecha.ToString("yyyyMMdd") & "' and PP.tipodoc='OP' and concep='OP' group by M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
 
                 End If
                 ' Merge matches columns by name, which is why the non-AdminPAQ queries alias their
@@ -97,9 +98,9 @@ Partial Public Class FrmAlm06
                                                                   "planea_produccion PP INNER JOIN mgw10005 M5 on PP.idprodu01=M5.cidprodu01",
                                                                   "WHERE IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) in(" & FolioLibre & ") and  BETWEEN(seccion,3,6) group by CCODIGOP01,M5.CNOMBREP01,cidprodu01").Tables(0)
                     Else
-                        cadMP = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto",
+                        cadMP = iclsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto",
                                                              "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
-                                                             "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" & FolioLibre & ") and seccion between 3 and 6 and M5.CCONTROLEXISTENCIA in (1,9, 17,3,25) group by CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
+                                                             "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" & FolioLibre & ") and seccion between 3 and 6 and M5.CCONTROLEXISTENCIA in (1,9, 17,3,25) group by M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)
                     End If
                 Else
                     MsgBox("Son demasiados folios para el filtro")

@@ -48,6 +48,7 @@ Partial Public Class FrmAlm07
         Else
             ' UNION drops duplicate rows and style 103 reads dates as dd/mm/yyyy. The final select
             ' leaves out orden, so this table has no orden column, unlike the AdminPAQ one.
+            ' Enmienda: estatus 1, la ruta de DevuelveDTS que no antepone SELECT a una consulta WITH.
             dtOrdProd = iclsDevuelveDts.DevuelveDTS("with op as(
                                                     SELECT CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident, CONVERT(Date, d.cfecha, 103) as cfecha, pp.orden
                                                     From planea_produccion pp left join admDocumentos d on pp.orden = d.CFOLIO and isnull(pp.SERIEDOC, '') = isnull(d.CSERIEDOCUMENTO, '')
@@ -57,7 +58,7 @@ Partial Public Class FrmAlm07
                                                     From planea_produccion pp inner join transacciodocto td on pp.orden = td.folio and isnull(pp.SERIEDOC, '') = isnull(td.serie, '')
                                                     WHERE pp.seccion=1 AND pp.padre='0' and pp.ent_prod>0 and pp.bcierrecos=0 and td.concep = 'OP' and pp.tipodoc = 'OP'
                                                     ) select row_number() OVER (ORDER BY orden) as id_auto, folio, ident, cfecha",
-                                                        "op", "order by orden", 0).Tables(0)
+                                                        "op", "order by orden", 1).Tables(0)
 
             'Carga Mi dt con los datos que necesito en mi Combo
             dtAlm = iclsDevuelveDts.DevuelveDTS("CIDALMACEN, ltrim(rtrim(CCODIGOALMACEN)) as CCODIGOALMACEN",

@@ -196,11 +196,12 @@ Partial Public Class FrmAlm07
                     ' The warehouse always comes from the first row of dtAlm. The fifth column is
                     ' a zero formatted with the configured unit decimals. If dtAlm has no rows,
                     ' the exception stops the fill and is shown below.
+                    ' Enmienda: 2 no es un TriState (FormatNumber lo rechaza); el cero lleva su dígito inicial.
                     dgvMateriaPrima.Rows.Add(dtDatos(p)("CIDPRODUCTO").ToString().Trim,
                                          dtDatos(p)("CCODIGOPRODUCTO").ToString().Trim,
                                          dtDatos(p)("CNOMBREPRODUCTO").ToString().Trim,
                                          dtAlm(0)("CCODIGOALMACEN").ToString().Trim,
-                                         FormatNumber(0, OdbConnection.iDecimalesUnidades, 2, 0, 0),
+                                         FormatNumber(0, OdbConnection.iDecimalesUnidades, TriState.True, 0, 0),
                                          dtDatos(p)("consumos").ToString().Trim)
                 End If
             Next

@@ -23,7 +23,8 @@ Partial Public Class FrmAlm07
 
             dTotal = 0
             If dSuma = CDbl(dgvTotales.Item("entradaTotMP", y).Value) Then
-                Dim iFila As Integer = iObtenRen(dgvTotales.Item("codigoProMP", y).Value)
+                ' Enmienda: el código del total está en codigoTotMp (codigoProMP es de dgvDistribucion).
+                Dim iFila As Integer = iObtenRen(dgvTotales.Item("codigoTotMp", y).Value)
                 If dSuma < CDbl(dgvTotales.Item("cantidadTotMP", y).Value) Then
                     dTotal = FormatNumber(CDbl(dgvTotales.Item("cantidadTotMP", y).Value) - dSuma, iDecimalesUnidades, True, TriState.UseDefault, TriState.UseDefault)
                     ' The whole rounding difference lands on one row. For example, a total of 10
@@ -64,7 +65,8 @@ Partial Public Class FrmAlm07
             Dim dPorcentaje As Double = 0
             Dim sAlmacenProduccion As String = Nothing
             For j = 0 To dgvTotales.RowCount - 1
-                If dgvTotales.Item("codigoTotMP", j).Value.ToString.Trim <> dgvDistribucion.Item("codigoProMP", i).Value.ToString.Trim Then Continue For
+                ' Enmienda: la columna se llama codigoTotMp (Mono distingue mayúsculas).
+                If dgvTotales.Item("codigoTotMp", j).Value.ToString.Trim <> dgvDistribucion.Item("codigoProMP", i).Value.ToString.Trim Then Continue For
                 ' Example: quantity 50 over entries of 200 gives 0.25, so an entry of 40 receives
                 ' 10. A zero entry total gives Infinity or NaN.
                 dPorcentaje = CDbl(dgvTotales.Item("cantidadTotMP", j).Value) / CDbl(dgvTotales.Item("entradaTotMP", j).Value)

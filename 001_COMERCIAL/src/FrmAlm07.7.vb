@@ -25,8 +25,9 @@ Partial Public Class FrmAlm07
             ' Stops the whole save at the first row whose distributed quantity (column 3)
             ' exceeds the consumed quantity (column 8), before anything is written.
             For k = 0 To dgvDistribucion.RowCount - 1
-                dTotal = dgvDistribucion.Item(8, k).Value
-                dCantidadend = dgvDistribucion.Item(3, k).Value
+                ' Enmienda: consumido en entradaProMP y distribuido en cantidadProMP (la 8 es la unidad).
+                dTotal = dgvDistribucion.Item("entradaProMP", k).Value
+                dCantidadend = dgvDistribucion.Item("cantidadProMP", k).Value
                 cporcodig = dgvDistribucion.Item(2, k).Value
                 corde = dgvDistribucion.Item(1, k).Value
 

@@ -1777,7 +1777,8 @@ Partial Class FrmAlm07
         ' 
         cCosto.HeaderText = "Costo"
         cCosto.MinimumWidth = 70
-        cCosto.Name = "cCosto"
+        ' Enmienda: documentoAltonivel lee el costo de la celda "Costo" y guardarTransaccion "cobserv1".
+        cCosto.Name = "Costo"
         cCosto.ReadOnly = True
         cCosto.Width = 85
         ' 
@@ -1802,7 +1803,7 @@ Partial Class FrmAlm07
         cObserv1.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
         cObserv1.HeaderText = "Observaciones"
         cObserv1.MinimumWidth = 70
-        cObserv1.Name = "cObserv1"
+        cObserv1.Name = "cobserv1"
         ' 
         ' Column4
         ' 

@@ -5,7 +5,8 @@ Partial Public Class FrmVts03
         rutactual = FrmPrincipal.PRutaEmpresa
         ' Keeps the text before the last backslash: "C:\Data\Co1" gives "C:\Data". The path needs
         ' at least one backslash, because a length of -1 makes Mid throw.
-        rutatemp = Mid(rutactual, 1, rutactual.LastIndexOf("\"))
+        ' Enmienda: en el servidor SQL la ruta es el nombre de la base (sin "\"): se queda completa
+        rutatemp = Mid(rutactual, 1, If(rutactual.Contains("\"), rutactual.LastIndexOf("\"), rutactual.Length))
         Call CreaConnection(rutactual, sTipoSistema)
 
         lblEstado.Text = String.Empty
@@ -13,7 +14,11 @@ Partial Public Class FrmVts03
 
         ' Decimal places for amounts are read from the database, so the price box shows the
         ' configured precision.
-        decim = CInt(ICLSDevuelveDts.DevuelveValor(" cdecimal02 ", " mgw10000 ", "", "S"))
+        If sTipoSistema = "AdminPAQ" Then
+            decim = CInt(ICLSDevuelveDts.DevuelveValor(" cdecimal02 ", " mgw10000 ", "", "S"))
+        Else ' Enmienda: en el servidor SQL los decimales del precio están en admParametros
+            decim = CInt(ICLSDevuelveDts.DevuelveValor("CDECIMALESPRECIOVENTA", "admParametros", "", "S"))
+        End If
 
         txtDPrecio.Text = FormatNumber(0, decim)
 
@@ -92,7 +97,7 @@ Partial Public Class FrmVts03
                               CCODIGOC01_x = c.Field(Of Object)("CCODIGOC01") Into g = Group
 
             bsPedidos = New BindingSource
-            bsPedidos.DataSource = (From c In dttConsulta Select folioP = c.folio, nombreP = c.nombre, CUNIDADE01 = c.CUNIDADE01_x, CTEXTOEX01 = c.CTEXTOEX01_x, CIDCLIEN01 = c.CIDCLIEN01_x, CIDDOCUM01 = c.CIDDOCUM01_x, CFECHA = c.CFECHA_x, COBSERVA01 = c.COBSERVA01_x, CCODIGOC01 = c.CCODIGOC01_x)
+            bsPedidos.DataSource = (From c In dttConsulta Select folioP = c.folio, nombreP = c.nombre, CUNIDADE01 = c.CUNIDADE01_x, CTEXTOEX01 = c.CTEXTOEX01_x, CIDCLIEN01 = c.CIDCLIEN01_x, CIDDOCUM01 = c.CIDDOCUM01_x, CFECHA = c.CFECHA_x, COBSERVA01 = c.COBSERVA01_x, CCODIGOC01 = c.CCODIGOC01_x).ToList() ' Enmienda: lista (la BindingSource de Mono reinicia el enumerador y LINQ no lo permite)
 
             dgvPedidos.DataSource = bsPedidos
 
@@ -148,7 +153,7 @@ Partial Public Class FrmVts03
 
 
             bsDetalles = New BindingSource
-            bsDetalles.DataSource = dttConsulta
+            bsDetalles.DataSource = dttConsulta.ToList() ' Enmienda: lista, como la de pedidos
             dgvDetallesP.DataSource = bsDetalles
 
             If dgvDetallesP.Rows.Count > 0 Then

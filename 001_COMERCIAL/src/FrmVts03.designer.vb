@@ -411,11 +411,11 @@ Partial Class FrmVts03
         '
         'FechaD
         '
-        Me.FechaD.DataPropertyName = "FechaD"
+        Me.FechaD.DataPropertyName = "fechaD" ' Enmienda: el nombre de la consulta y de CargarDetalles (la rejilla de Mono distingue mayúsculas)
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.FechaD.DefaultCellStyle = DataGridViewCellStyle4
         Me.FechaD.HeaderText = "Fecha de Entrega"
-        Me.FechaD.Name = "FechaD"
+        Me.FechaD.Name = "fechaD"
         Me.FechaD.ReadOnly = True
         Me.FechaD.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '

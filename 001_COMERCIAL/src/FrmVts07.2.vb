@@ -33,6 +33,9 @@ Partial Public Class FrmVts07
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         Me.bg = New BackgroundWorker
+        ' Enmienda: documentoAltonivel lee de cada partida las celdas "Column5" (orden) y "Column4" ("DEV"), que el diseño no trae
+        dgvDocumento.Columns.Add("Column5", "") : dgvDocumento.Columns("Column5").Visible = False
+        dgvDocumento.Columns.Add("Column4", "") : dgvDocumento.Columns("Column4").Visible = False
     End Sub
     ''' <summary>
     ''' This runs when the window handle goes away on close, releasing the background tasks that ran

@@ -10,15 +10,18 @@ Partial Public Class FrmVts07
     Private Sub mover(ByVal indice As Integer)
         Try
             txtCli.Text = dtTotal(indice - 1)(1)
-            txtrfc.Text = dtTotal(indice - 1)(2)
-            txtDir.Text = Trim(dtTotal(indice - 1)(4)) & " " & Trim(dtTotal(indice - 1)(5))
-            txtCodCli.Text = Trim(dtTotal(indice - 1)(0))
-            idDirec = Trim(dtTotal(indice - 1)(11))
+            ' Enmienda: columnas de dtTotal según su SELECT (0 pedido, 1 razón, 2 pedido, 3 idclien01, 4 rfc, 5 calle,
+            ' 6 colonia, 7 código de cliente, 8 agente, 9 estatus, 10 dirección, 11 folio del embarque)
+            txtrfc.Text = dtTotal(indice - 1)(4)
+            txtDir.Text = Trim(dtTotal(indice - 1)(5).ToString) & " " & Trim(dtTotal(indice - 1)(6).ToString)
+            txtCodCli.Text = Trim(dtTotal(indice - 1)(7))
+            idDirec = Trim(dtTotal(indice - 1)(10).ToString)
             Dim dtNuevo As DataTable
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtNuevo = IClsDevuelveDts.DevuelveDTS("Cnombrep01,cantidad,pedido,Movorigen,Cidprodu01,Ccodigoa01,Folio,idmov", "mov_embarque INNER JOIN mgw10003 ON mov_embarque.Cidalmacen=mgw10003.Cidalmacen", "WHERE folio=" & dtTotal(indice - 1)(12) & " AND idclien01=" & dtTotal(indice - 1)(0) & "AND smaquila=0", 0).Tables(1)
             Else
-                dtNuevo = IClsDevuelveDts.DevuelveDTS("Cnombrep01,cantidad,pedido,Movorigen,Cidprodu01,CCODIGOALMACEN,Folio,idmov", "mov_embarque INNER JOIN admAlmacenes M3 ON mov_embarque.Cidalmacen=m3.Cidalmacen", "WHERE folio=" & dtTotal(indice - 1)(3) & " AND idclien01=" & dtTotal(indice - 1)(9) & "AND smaquila=0", 0).Tables(4)
+                ' Enmienda: folio (11) e idclien01 (3) de dtTotal, la tabla única de DevuelveDTS y la llave idemb de mov_embarque
+                dtNuevo = IClsDevuelveDts.DevuelveDTS("Cnombrep01,cantidad,pedido,Movorigen,Cidprodu01,CCODIGOALMACEN,Folio,idemb", "mov_embarque INNER JOIN admAlmacenes M3 ON mov_embarque.Cidalmacen=m3.Cidalmacen", "WHERE folio=" & dtTotal(indice - 1)(11) & " AND idclien01=" & dtTotal(indice - 1)(3) & " AND smaquila=0", 0).Tables(0)
             End If
             dgvDocumento.Rows.Clear()
             Dim subtotal As Double = 0
@@ -30,24 +33,26 @@ Partial Public Class FrmVts07
                 Else
                     dgvDocumento.Item(1, index).Value = Trim(IClsDevuelveDts.DevuelveValor("CCODIGOPRODUCTO", "admProductos", "WHERE CIDPRODUCTO=" & dtNuevo(index)(4).ToString, "S"))
                 End If
-                dgvDocumento.Item(5, index).Value = dtNuevo(index)(7).ToString
+                ' Enmienda: columnas de dgvDocumento por su nombre (el diseño tiene 11: Part., codigo, descrip, cant, precio,
+                ' importe, Idmov, Column6 idProd, almacen, folio PedCli, idemb)
+                dgvDocumento.Item("idemb", index).Value = dtNuevo(index)(7).ToString
+                dgvDocumento.Item("cant", index).Value = dtNuevo(index)(1).ToString
                 dgvDocumento.Item(6, index).Value = dtNuevo(index)(3).ToString '' movorigen
-                Dim mov As String = Trim(dtNuevo(index)(6).ToString)
+                Dim mov As String = Trim(dtNuevo(index)(4).ToString)
                 dgvDocumento.Item(7, index).Value = mov
-                Dim query = From row In dtDocumento Where CType(row.Field(Of Integer)("Cidproducto"), String) = mov
+                Dim query = From row In dtDocumento Where row("Cidprodu01").ToString = mov
                 For Each rows In query
-                    dgvDocumento.Item(9, index).Value = FormatNumber(rows("Cprecio"), decPrecio, TriState.False, TriState.False, TriState.False)
+                    dgvDocumento.Item("precio", index).Value = FormatNumber(rows("Cprecio"), decPrecio, TriState.False, TriState.False, TriState.False)
                 Next
-                If dgvDocumento.Item(8, index).Value = "" Then
-                    dgvDocumento.Item(8, index).Value = FormatNumber(0, decPrecio, TriState.False, TriState.UseDefault, TriState.True)
+                If dgvDocumento.Item("precio", index).Value = "" Then
+                    dgvDocumento.Item("precio", index).Value = FormatNumber(0, decPrecio, TriState.False, TriState.UseDefault, TriState.True)
                 End If
                 '' se calcula el total y acumulamos en sub total
-                dgvDocumento.Item(10, index).Value = FormatNumber(dgvDocumento.Item(3, index).Value * dgvDocumento.Item(8, index).Value, decPrecio, TriState.False, TriState.True, TriState.True)
-                subtotal = subtotal + dgvDocumento.Item(10, index).Value
-                dgvDocumento.Item(14, index).Value = dtNuevo(index)(0).ToString
-                dgvDocumento.Item(15, index).Value = dtNuevo(index)(2).ToString '' pedido
-                dgvDocumento.Item(16, index).Value = dtNuevo(index)(5).ToString
-                dgvDocumento.Item(17, index).Value = dtNuevo(index)(6).ToString
+                dgvDocumento.Item("importe", index).Value = FormatNumber(dgvDocumento.Item(3, index).Value * dgvDocumento.Item("precio", index).Value, decPrecio, TriState.False, TriState.True, TriState.True)
+                subtotal = subtotal + dgvDocumento.Item("importe", index).Value
+                dgvDocumento.Item("descrip", index).Value = dtNuevo(index)(0).ToString
+                dgvDocumento.Item("folio", index).Value = dtNuevo(index)(2).ToString '' pedido
+                dgvDocumento.Item("almacen", index).Value = dtNuevo(index)(5).ToString
 
             Next
 

@@ -192,14 +192,14 @@ Public Class AlmacenTests
         Next
         Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P94', 'PROCESO 94', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9440, '1,2', 1005), (9440, '2,1', 1006)")
-        Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (46, 101, 0, 0), (81, 106, 0, 0), (42, 102, 0, 1)")
+        Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (46, 101, 0, 0), (81, 106, 0, 0), (42, 102, 0, 1), (44, 102, 0, 0)")
     End Sub
 
     Private Shared Sub BorraOrdenAutomatica()
         Sql("DELETE FROM planea_produccion WHERE orden=9440 AND tipodoc='OP'")
         Sql("DELETE FROM procesos WHERE clave='P94'")
         Sql("DELETE FROM tblconceptostk WHERE ident=9440")
-        Sql("DELETE FROM tblconfiguraciontk WHERE (ident=46 AND ctipodoc=101) OR (ident=81 AND ctipodoc=106) OR (ident=42 AND ctipodoc=102)")
+        Sql("DELETE FROM tblconfiguraciontk WHERE (ident=46 AND ctipodoc=101) OR (ident=81 AND ctipodoc=106) OR (ident=42 AND ctipodoc=102) OR (ident=44 AND ctipodoc=102)")
     End Sub
 
     ' En la búsqueda F3 elige el renglón del código, como el usuario.
@@ -265,6 +265,164 @@ Public Class AlmacenTests
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
             BorraOrdenAutomatica()
+        End Try
+    End Sub
+
+    ' Orden 9470 (folio vacío, "9470->OP"): PT001 con 5 por producir y su materia prima MP001 (10).
+    Private Shared Function SiembraOrden9470() As Integer
+        Sql("DELETE FROM planea_produccion WHERE orden=9470")
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, 5}, New Object() {"PT001", "MP001", 2, 3, 10}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+                "VALUES (9470, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', @p4, @p4, @p1, 0, 1, 0, 0, 0, 0, 1)", renglon)
+        Next
+        Return CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9470 AND seccion=3")(0)(0))
+    End Function
+
+    ' Trabajo: FrmAlm06 Guardar. El renglón de distribución que deja Aceptar (orden, materia prima,
+    ' explosión, almacén, ident, idprodu01) se asienta en el SDK como salida del concepto 2.
+    <Fact>
+    Public Sub DistribucionDeSalidasAsientaLaSalidaDeLaOrden()
+        AbreEmpresaDemo()
+        Dim ident As Integer = SiembraOrden9470()
+        ' Lo reservado para el renglón de la orden sale del lote al guardar.
+        Sql("DELETE FROM acumuladolotestk WHERE lote='LT-9470'")
+        Sql("INSERT INTO acumuladolotestk (Cidprodu01, Lote, Cunidades, Cidalmacen) VALUES (2, 'LT-9470', 20, 1)")
+        Sql("INSERT INTO tblreservado (idplanea, lote, cantidad, acumulado) VALUES (@p0, 'LT-9470', 10, 0)", ident)
+        Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
+        Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
+        Dim avisos As New List(Of String)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
+                frm.Show()
+                frm.txtCodConcep.Text = "2"
+                frm.dgvDistribucion.Rows.Add("9470->OP", "MP001", "MATERIA PRIMA UNO", "10", "", "1", ident.ToString, "2")
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                Assert.Equal(0, frm.dgvDistribucion.RowCount)
+            End Using
+            Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                           "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
+            Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
+            Assert.Equal("2|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+            Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
+            Dim tran = Sql("SELECT D.tipomov, M.codprod, CAST(M.unidades AS int) FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
+            Assert.Equal("Salida|MP001|10", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+        Finally
+            Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
+            Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
+            Sql("DELETE FROM acumuladolotestk WHERE lote='LT-9470'")
+            Sql("DELETE FROM tblreservado WHERE lote='LT-9470'")
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM planea_produccion WHERE orden=9470")
+        End Try
+    End Sub
+
+    ' Trabajo: FrmAlm07 Entradas por devolución. La orden 9471 (OP registrada en transacciodocto)
+    ' consumió 10 de cada materia prima; se buscan sus órdenes, se elige la 9471, se analiza, se
+    ' devuelven 4 de la primera materia prima y Guardar asienta la entrada del concepto 1.
+    <Fact>
+    Public Sub EntradaPorDevolucionRegresaLaMateriaPrimaAlAlmacen()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden=9471")
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, 0}, New Object() {"PT001", "MP001", 2, 3, 10}, New Object() {"PT001", "MP002", 3, 3, 10}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+                "VALUES (9471, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', 10, 10, @p1, 0, 1, @p4, 0, 0, 0, 1)", renglon)
+        Next
+        Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
+        Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
+        Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9471, '', '01/12/2026', 'OP')")
+        Dim avisos As New List(Of String)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
+        Dim producto As String
+        Try
+            ' Como el usuario: la opción M40010 del menú principal abre la forma.
+            Dim opcion As ToolStripMenuItem = COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
+                SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = "M40010")
+            Dim hecho As Boolean = False, falla As Exception = Nothing
+            Dim trabajo As New Timer With {.Interval = 300}
+            AddHandler trabajo.Tick, Sub()
+                                         Dim frm As COMERCIAL.FrmAlm07 = Application.OpenForms.OfType(Of COMERCIAL.FrmAlm07)().FirstOrDefault()
+                                         If frm Is Nothing Then Exit Sub
+                                         trabajo.Stop()
+                                         Try
+                                             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                                             Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
+                                             Dim fuente As DataGridView = frm.dgvFuente
+                                             fuente.CurrentCell = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9471->OP").Cells(0)
+                                             Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                                             Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
+                                             Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
+                                             producto = CStr(frm.dgvMateriaPrima.Item("codigoMP", 0).Value)
+                                             frm.dgvMateriaPrima.Item("cantidadMP", 0).Value = "4"
+                                             Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                                             Assert.True(frm.dgvDistribucion.RowCount = 1, String.Join(" | ", avisos))
+                                             Assert.Equal(4D, CDec(frm.dgvDistribucion.Item("cantidadProMP", 0).Value))
+                                             frm.txtCodConcep.Text = "1"
+                                             Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                                             Assert.Equal(0, frm.dgvDistribucion.RowCount)
+                                         Catch ex As Exception
+                                             falla = ex
+                                         End Try
+                                         frm.Close()
+                                         hecho = True
+                                     End Sub
+            Using t As Timer = CierraAvisos(avisos)
+                trabajo.Start()
+                opcion.PerformClick()
+                Dim limite As Date = Now.AddSeconds(30)
+                While Not hecho AndAlso Now < limite
+                    Application.DoEvents()
+                End While
+            End Using
+            trabajo.Dispose()
+            Assert.True(hecho, "la opción M40010 no abrió FrmAlm07: " & String.Join(" | ", avisos))
+            If falla IsNot Nothing Then Throw falla
+            Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                           "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
+            Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
+            Assert.Equal("1|" & producto & "|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+            Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
+            Assert.Equal("Entrada|" & producto, String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
+            Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
+            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM planea_produccion WHERE orden=9471")
+        End Try
+    End Sub
+
+    ' Trabajo: FrmAmp06 Ejecutar. El rango de órdenes 9472 trae la orden como encabezado y su materia
+    ' prima pendiente (cantidad - salida_act) con unidad, serie e ident de planea_produccion.
+    <Fact>
+    Public Sub ConsolidadoDeConsumoListaLoPendienteDeLaOrden()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden=9472")
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, 0}, New Object() {"PT001", "MP001", 2, 3, 4}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+                "VALUES (9472, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', 10, 10, @p1, 0, 1, @p4, 0, 0, 0, 1)", renglon)
+        Next
+        Dim ident As String = Sql("SELECT ident FROM planea_produccion WHERE orden=9472 AND seccion=3")(0)(0).ToString
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp06
+                frm.Show()
+                frm.txtDesde.Text = "9472->OP"
+                frm.txtHasta.Text = "9472->OP"
+                Llama(frm, "tsbagregar_Click", frm, EventArgs.Empty)
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                Dim grid As DataGridView = frm.dgvConsolidadoExplosion
+                Assert.Equal(2, grid.RowCount)
+                Assert.Equal(">>|9472->OP", grid.Item(0, 0).Value & "|" & grid.Item(1, 0).Value)
+                Assert.Equal("MP001|KG|6.0000|" & ident, String.Join("|", {0, 2, 3, 10}.Select(Function(c) CStr(grid.Item(c, 1).Value).Trim)))
+            End Using
+        Finally
+            Sql("DELETE FROM planea_produccion WHERE orden=9472")
         End Try
     End Sub
 End Class

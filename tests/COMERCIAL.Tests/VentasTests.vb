@@ -139,4 +139,75 @@ Public Class VentasTests
         Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9182)
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=10", 9915)
     End Sub
+    ' Hoja de embarque liberada (doc_embarque/mov_embarque, como las escribe FrmEmb01) de un pedido en el
+    ' host; "Facturar" la carga y "Guardar" da de alta la factura con el SDK y marca la partida del embarque.
+    Private Shared Sub SiembraEmbarque(folio As Integer)
+        BorraEmbarque(folio)
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Torton','XYZ-9',2,1)", folio)
+        Sql("INSERT INTO doc_embarque (Folio,Fecha,Unidad,Elaboro,Instruccio,Estatus) VALUES (@p0,@p1,@p0,'Ana','',1)", folio, Today)
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CIDAGENTE, CUNIDADESPENDIENTES, CCANCELADO) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV', 1, 5, 0)", folio, Today)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO) VALUES (@p0, @p0, 1, 1, 1, 5, 5, 100)", folio)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie) VALUES (@p0, 50, 'Embarques', 'P', '')", folio)
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, @p0, 'Centro')", "Calle " & folio)
+        Sql("INSERT INTO Mov_embarque (folio, pedido, idclien01, crazonso01, cidprodu01, cnombrep01, cantidad, movorigen, smaquila, cidalmacen, movfinal) VALUES (@p0, @p0, 1, 'CLIENTE DEMO SA DE CV', 1, 'PRODUCTO TERMINADO UNO', 5, @p0, 0, 1, 0)", folio)
+    End Sub
+
+    Private Shared Sub BorraEmbarque(folio As Integer)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CREFERENCIA='Alta RenvoRo' AND CIDCONCEPTODOCUMENTO=4)")
+        Sql("DELETE FROM admDocumentos WHERE CREFERENCIA='Alta RenvoRo' AND CIDCONCEPTODOCUMENTO=4")
+        Sql("DELETE FROM Mov_embarque WHERE folio=@p0", folio)
+        Sql("DELETE FROM doc_embarque WHERE Folio=@p0", folio)
+        Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", folio)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", folio)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", folio)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", folio)
+        Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE=@p0", "Calle " & folio)
+    End Sub
+
+    <Fact>
+    Public Sub FacturaDelEmbarqueSeDaDeAltaEnElHost()
+        AbreEmpresaDemo()
+        SiembraEmbarque(9201)
+        Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=4").Rows(0)(0)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
+        Try
+            OdbConnection.tipoMovimiento = "Facturas"
+            Dim frm As New FrmVts07
+            frm.Show()
+            Espera(frm, 2)
+            Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
+            Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9201")
+            Assert.Equal("Torton", CStr(fila.Cells("Column14").Value))
+            fila.Cells("Column4").Value = True
+            Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+            Espera(frm, 3)
+            Assert.Equal("C001", CType(Campo(frm, "txtCodCli"), TextBox).Text)
+            Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
+            Assert.Equal(1, partidas.RowCount)
+            Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
+            Assert.Equal(100.0, CDbl(partidas.Item("precio", 0).Value))
+            Dim folio As String = CType(Campo(frm, "lblFolio"), Label).Text
+            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+            Espera(frm, 1)
+            Assert.Contains("El registro se grabo correctamente", avisos)
+
+            Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
+            Assert.Equal(1, factura.Rows.Count)
+            Assert.Equal(1, CInt(factura.Rows(0)(0)))
+            Assert.Equal(5, CInt(factura.Rows(0)(1)))
+            Assert.Equal(9201, CInt(factura.Rows(0)(3)))
+            ' la partida del embarque apunta al movimiento que la facturó y el pedido ya no tiene pendientes
+            Assert.Equal(CInt(factura.Rows(0)(2)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9201).Rows(0)(0)))
+            Assert.Equal(0, CInt(Sql("SELECT CUNIDADESPENDIENTES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9201).Rows(0)(0)))
+            frm.Close()
+        Finally
+            t.Stop()
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            BorraEmbarque(9201)
+            Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=4", noFolio)
+        End Try
+    End Sub
 End Class

@@ -52,13 +52,21 @@ Public Class ConfiguracionTests
             Llama(frm, "GuardaPermisos", "M80000,M80002", 0)
         End Using
         Dim menu As MenuStrip = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal
-        Call New CLSConfiguraControl().configuraMenu(menu, 8)
         Dim todos = menu.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripItem).Concat({g})).ToList()
-        Dim item = Function(nombre As String) todos.First(Function(i) i.Name = nombre)
-        Assert.True(item("M80000").Enabled)
-        Assert.True(item("M80002").Enabled)
-        Assert.False(item("M80004").Enabled)
-        Assert.False(item("M10000").Enabled)
+        ' El menú es de la ventana principal que comparten las pruebas: al final queda como estaba.
+        Dim antes As List(Of Boolean) = todos.Select(Function(i) i.Enabled).ToList()
+        Try
+            Call New CLSConfiguraControl().configuraMenu(menu, 8)
+            Dim item = Function(nombre As String) todos.First(Function(i) i.Name = nombre)
+            Assert.True(item("M80000").Enabled)
+            Assert.True(item("M80002").Enabled)
+            Assert.False(item("M80004").Enabled)
+            Assert.False(item("M10000").Enabled)
+        Finally
+            For k As Integer = 0 To todos.Count - 1
+                todos(k).Enabled = antes(k)
+            Next
+        End Try
     End Sub
 
     <Fact>
@@ -127,6 +135,8 @@ Public Class ConfiguracionTests
     <Fact>
     Public Sub AccesosDirectosGuardadosEnMenuPrinovioAparecenEnLaVentanaPrincipal()
         AbreEmpresaDemo()
+        ' El catálogo de accesos (tksmenu) lo llena verifica_datos desde tblActualiza, como al abrir la empresa.
+        Call New ClsGeneraTablas().verifica_datos("General")
         Dim principal = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal
         principal.Usuario = 9901
         Sql("DELETE FROM tblaccesostks WHERE iduser = @p0", 9901)
@@ -172,6 +182,7 @@ Public Class ConfiguracionTests
     <Fact>
     Public Sub MenuPrinovioNoAceptaMasDeOchoAccesos()
         AbreEmpresaDemo()
+        Call New ClsGeneraTablas().verifica_datos("General")
         Sql("UPDATE tksmenu SET edom = 1, idc = idmenu WHERE idmenu <= 8")
         Dim frm As New MenuPrinovio
         Try

@@ -136,8 +136,8 @@ Public Class CostosTests
     Public Sub CentroDeCostoSeGuardaDesdeElMenuYSeElimina()
         AbreEmpresaDemo()
         Sql("DELETE FROM tblconcepgastosprinovio WHERE codconcep = @p0", "CC9701")
-        Sql("DELETE FROM procesos WHERE id_pross = @p0", 9701)
-        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (@p0, 'C97', 'PROCESO COSTOS 9701')", 9701)
+        Sql("DELETE FROM procesos WHERE id_pross IN (@p0, @p1)", 9700, 9701)
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (@p0, 'C9700', 'PROCESO COSTOS 9700'), (@p1, 'C97', 'PROCESO COSTOS 9701')", 9700, 9701)
         Dim avisos As New List(Of String)
         Dim titulo As String = Nothing
         Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
@@ -148,6 +148,11 @@ Public Class CostosTests
                                      If frm Is Nothing Then Exit Sub
                                      trabajo.Stop()
                                      titulo = frm.Text
+                                     ' El combo asigna al cambiar de proceso: si 9701 ya es el elegido
+                                     ' (el primero de la lista), se pasa por 9700 y Nuevo lo quita.
+                                     frm.txtCodigoP.Text = "CC9701"
+                                     frm.txtNombreP.Text = "CENTRO PRUEBA 9701"
+                                     frm.cmbProcesos.SelectedValue = 9700
                                      frm.tstFormula.PerformClick()
                                      frm.txtCodigoP.Text = "CC9701"
                                      frm.txtNombreP.Text = "CENTRO PRUEBA 9701"
@@ -177,7 +182,7 @@ Public Class CostosTests
         End Using
         Assert.Equal({"Deseas eliminar este registro", "La transacción se completo de forma exitosa"}, avisos)
         Assert.Equal(0, Sql("SELECT 1 FROM tblconcepgastosprinovio WHERE codconcep = @p0", "CC9701").Rows.Count)
-        Sql("DELETE FROM procesos WHERE id_pross = @p0", 9701)
+        Sql("DELETE FROM procesos WHERE id_pross IN (@p0, @p1)", 9700, 9701)
     End Sub
 
     ' Regla: sin proceso asignado el centro no se guarda.

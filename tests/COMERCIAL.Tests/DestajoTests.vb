@@ -164,7 +164,8 @@ Public Class DestajoTests
         BorraNomina()
         Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper) VALUES (9841, '9841', 'Operario 9841')")
         Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act) VALUES (9842, 'ACT9842', 'Rebabeo', 2.5, 3, 1)")
-        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, proceso) VALUES (9843, 'M9843', 'Molde 9843', 'INY')")
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9848, 'P9848', 'Proceso 9848')")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, proceso) VALUES (9843, 'M9843', 'Molde 9843', 'P9848')")
         Sql("INSERT INTO tblasignacion (idasig, idmolde, idactivida, secuencia, costo, idprodu01) VALUES (9844, 9843, 9842, 1, 2.5, 1)")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9845, '0', 'C9845', 9845, 'A01', 'OP', '', 1)")
         Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon) VALUES (9846, 9845, 1, 9842, 10, 1)")
@@ -202,6 +203,7 @@ Public Class DestajoTests
         Sql("DELETE FROM moldes WHERE id_molde = 9843")
         Sql("DELETE FROM tblactividades WHERE idactivid = 9842")
         Sql("DELETE FROM tbloperarios WHERE idoperario = 9841")
+        Sql("DELETE FROM procesos WHERE id_pross = 9848")
     End Sub
 
     ' Nómina diaria (FrmRptDsj03): sin filtro de operario ni de proceso Aceptar (thrReporte, lo que

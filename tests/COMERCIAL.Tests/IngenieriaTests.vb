@@ -401,6 +401,9 @@ Public Class IngenieriaTests
     <Fact>
     Public Sub ActualizarListaProductosConYSinEstructuraYFiltraPorProducto()
         AbreEmpresaDemo()
+        ' La opción 44 que la forma lee al abrirse; una empresa nueva no la trae.
+        Dim sinOpcion44 As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident = 44 AND ctipodoc = 102").Rows.Count = 0
+        If sinOpcion44 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Operación integradora', 0, 102)")
         Dim frm As New FrmIng20
         Dim avisos As New List(Of String)
         Dim rejilla As DataGridView = CType(Campo(frm, "dgvMolMaq"), DataGridView)
@@ -424,6 +427,7 @@ Public Class IngenieriaTests
         End Using
         frm.Hide()
         Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9642")
+        If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident = 44 AND ctipodoc = 102")
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Assert.Equal({"PT9642:OP9642", "PT9643:"}, filas.ToArray)
         BorraSiembra()

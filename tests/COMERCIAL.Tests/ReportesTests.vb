@@ -8,12 +8,13 @@ Public Class ReportesTests
     Private Shared Function SiembraPlan(folio As Integer, finicial As String, cantidad As Integer, entregas As Integer) As Integer
         BorraPlan(folio)
         Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, unidad, cantidad, reservado, salida_act, ent_prod, cidmovim01, orden, folio, seriedoc, tipodoc, cnombrep01, proceso, maquina, molde, finicial, ffinal, tinicial, tfinal, statord, cancel_vir, serie, bactiva, bcierrecos, bestatus) " &
-            "VALUES ('0', 'PT001', 1, 1, '1', @p1, 0, 0, @p2, 0, @p0, '', '', 'OP', 'PRODUCTO TERMINADO UNO', 'INY', 'MAQ9550', 'MOL9550', @p3, @p3, 8, 16, 0, 0, '1', 0, 0, 0)", folio, cantidad, entregas, finicial)
+            "VALUES ('0', 'PT001', 1, 1, '1', @p1, 0, 0, @p2, 0, @p0, '', '', 'OP', 'PRODUCTO TERMINADO UNO', 'P9551', 'MAQ9550', 'MOL9550', @p3, @p3, 8, 16, 0, 0, '1', 0, 0, 0)", folio, cantidad, entregas, finicial)
         Return CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=@p0 AND tipodoc='OP'", folio)(0)(0))
     End Function
 
     Private Shared Sub BorraPlan(folio As Integer)
         Sql("DELETE FROM planea_produccion WHERE orden=@p0 AND tipodoc='OP'", folio)
+        Sql("DELETE FROM procesos WHERE clave=@p0", "P9551")
     End Sub
 
     ' Mientras corre un BackgroundWorker de la forma, sus avisos de fin llegan por la cola de mensajes.
@@ -67,6 +68,8 @@ Public Class ReportesTests
     Public Sub AvancePorProcesoDaLosDatosDeLaGrafica()
         AbreEmpresaDemo()
         SiembraPlan(9551, "2030/03/05", 5, 2)
+        ' El proceso del renglón, que la consulta une por clave (una empresa nueva no trae procesos).
+        Sql("INSERT INTO procesos (clave, nombre) VALUES (@p0, @p1)", "P9551", "PROCESO 9551")
         Try
             Dim frm As FrmGen29 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmGen29)), FrmGen29)
             GC.SuppressFinalize(frm)
@@ -79,7 +82,7 @@ Public Class ReportesTests
             Dim args As Object() = {Nothing}
             Llama(frm, "porcentajeAvance", args)
             Dim fila As DataRow = CType(args(0), DataTable).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("concepto")) = "9551")
-            Assert.Equal("INYECCION", fila("proceso"))
+            Assert.Equal("PROCESO 9551", fila("proceso"))
             Assert.Equal(5D, CDec(fila("cantidad")))
             Assert.Equal(2D, CDec(fila("entregas")))
         Finally

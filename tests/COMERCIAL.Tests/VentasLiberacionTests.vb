@@ -126,6 +126,9 @@ Public Class VentasLiberacionTests
         Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9320)
         Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, cidmovim01, seccion, reservado, salida_act, cancel_vir, estado, ffinal) VALUES (@p0, '', '', 'P', @p0, 1, 5, 3, 0, 0, '')", 9320)
         SiembraEstado(9321, "CLIENTE CANCELA", 41)
+        ' La opción 44 (validar fechas de producción) que lee el cierre; una empresa nueva no la trae.
+        Dim sinOpcion44 As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102").Rows.Count = 0
+        If sinOpcion44 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Validar fechas', 0, 102)")
         Dim avisos As New List(Of String)
         Dim t As Timer = Contesta("Desea cerrar el folio", DialogResult.Yes, avisos)
         Dim frm As New FrmVts02
@@ -149,6 +152,7 @@ Public Class VentasLiberacionTests
         frm.Close()
         Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9320)
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0", 9321)
+        If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
         BorraPedido(9320)
     End Sub
 End Class

@@ -52,14 +52,12 @@ Partial Public Class FrmCmp02
                     iIdentFin = CInt(ICLSdevuelveDTS.DevuelveValor("max(ident)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)) ELSE LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)) END = '" + CmbOrdProdIni.Text.Replace("'", "''") + "' and seccion<=2", "S"))
                 End If
             End If
-            ' The text must hold a 7-character folio right before the first "-", and the order is
-            ' everything ahead of it. For "150000123->PD", "-" is at 9, so the order is "15" and
-            ' the folio is "0000123". A "-" earlier than position 7 throws, and the Catch shows
-            ' the error.
-            sordenIni = CmbOrdProdIni.Text.Substring(0, CmbOrdProdIni.Text.IndexOf("-") - 7)
-            sfolioIni = CmbOrdProdIni.Text.Substring(CmbOrdProdIni.Text.IndexOf("-") - 7, 7)
-            sOrdenFin = CmbOrdProdFin.Text.Substring(0, CmbOrdProdFin.Text.IndexOf("-") - 7)
-            sfolioFin = CmbOrdProdFin.Text.Substring(CmbOrdProdFin.Text.IndexOf("-") - 7, 8)
+            ' Enmienda: el folio es la letra de la empresa y la partida ("A01", ClsIdentificadorEmpresa, FrmPln02) y las
+            ' consultas comparan la partida (caracteres 2-3 del folio): "9870A01->OP" da orden 9870 y partida 01.
+            sordenIni = CmbOrdProdIni.Text.Substring(0, CmbOrdProdIni.Text.IndexOf("-") - 3)
+            sfolioIni = CmbOrdProdIni.Text.Substring(CmbOrdProdIni.Text.IndexOf("-") - 2, 2)
+            sOrdenFin = CmbOrdProdFin.Text.Substring(0, CmbOrdProdFin.Text.IndexOf("-") - 3)
+            sfolioFin = CmbOrdProdFin.Text.Substring(CmbOrdProdFin.Text.IndexOf("-") - 2, 2)
             ' This throws if the worker is still busy.
             BW1.RunWorkerAsync()
         Catch ex As Exception

@@ -249,4 +249,122 @@ Public Class ComprasEmbarquesTests
             BorraEmbarqueDePrueba()
         End Try
     End Sub
+
+    ' Orden 9870 liberada (seguimiento 21) con su producto y una materia prima (MP001, 20 por
+    ' producir, 5 ya consumidos). El folio de la orden es la letra identificadora de la empresa
+    ' (tblconceptostk ident 3, FrmGen08) más la partida: 'A01'; la orden se ve como "9870A01->OP".
+    ' La orden 9871 sólo tiene su producto. El almacén 9870 tiene mínimo 10 y máximo 100 de MP001 y nada en existencia.
+    Private Shared Function SiembraOrdenMrp() As String
+        BorraOrdenMrp(Nothing, False)
+        Dim dt As DataTable = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
+        Dim anterior As String = If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0).ToString)
+        If anterior Is Nothing Then
+            Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'A', 'Identificador de empresa', 1000)")
+        Else
+            Sql("UPDATE tblconceptostk SET clave='A' WHERE ident=3 AND ctipodoc=1000")
+        End If
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 21, 'OP', '', 1), (@p1, 21, 'OP', '', 1)", 9870, 9871)
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, bcierrecos) VALUES (@p0, 'A01', 'OP', '', '0', 'C9871', 1, 1, 0)", 9871)
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, unidad, cantidad, salida_act, bcierrecos, grupo, subgrupo, proceso) " &
+            "VALUES (@p0, 'A01', 'OP', '', '0', 'C9870', 1, 1, '1', 20, 0, 0, 0, 0, 'P9870'), (@p0, 'A01', 'OP', '', 'C9870', 'M9870', 2, 3, '2', 20, 5, 0, 0, 0, 'P9870')", 9870)
+        Sql("INSERT INTO admAlmacenes (CIDALMACEN, CCODIGOALMACEN, CNOMBREALMACEN) VALUES (@p0, '9870', 'ALMACEN 9870')", 9870)
+        Sql("INSERT INTO admMaximosMinimos (CIDPRODUCTO, CIDALMACEN, CEXISTENCIAMAXBASE, CEXISTENCIAMINBASE) VALUES (2, @p0, 100, 10)", 9870)
+        Return anterior
+    End Function
+
+    ' La clave anterior vuelve a su lugar (Nothing: no había renglón).
+    Private Shared Sub BorraOrdenMrp(anterior As String, Optional restaura As Boolean = True)
+        Sql("DELETE FROM planea_produccion WHERE orden IN (@p0,@p1)", 9870, 9871)
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (@p0,@p1) AND tipodoc='OP'", 9870, 9871)
+        Sql("DELETE FROM admMaximosMinimos WHERE CIDALMACEN=@p0", 9870)
+        Sql("DELETE FROM admAlmacenes WHERE CIDALMACEN=@p0", 9870)
+        If Not restaura Then Return
+        If anterior Is Nothing Then
+            Sql("DELETE FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
+        Else
+            Sql("UPDATE tblconceptostk SET clave=@p0 WHERE ident=3 AND ctipodoc=1000", anterior)
+        End If
+    End Sub
+
+    ' "Buscar" de la liberación de MRP sobre la orden escogida: el resumen da lo que pide la orden
+    ' de cada materia prima contra existencia, tránsito y mínimos/máximos del almacén, y "Excel"
+    ' lo deja en un libro.
+    <Fact>
+    Public Sub LiberacionDeMrpResumeLaMateriaPrimaDeLaOrden()
+        AbreEmpresaDemo()
+        Dim anterior As String = SiembraOrdenMrp()
+        Dim avisos As New List(Of String)
+        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
+        ' La forma que abre la opción "Liberación de MRP" del menú principal.
+        Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
+            SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = "M20002")
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As FrmCmp02 = CType(FrmPrincipal.AbreForma(CStr(opcion.Tag).Split("|"c)(0)), FrmCmp02)
+                frm.Show()
+                frm.cmbAlmacen.Text = "ALMACEN 9870"
+                frm.rdbFolio.Checked = True
+                Dim escoge = Sub(cmb As ComboBox) cmb.SelectedIndex = cmb.Items.Cast(Of DataRowView).ToList().FindIndex(Function(o) o("orden").ToString = "9870A01->OP")
+                escoge(frm.CmbOrdProdIni)
+                escoge(frm.CmbOrdProdFin)   ' la lista final sale de la orden inicial escogida
+                Assert.Equal("9870A01->OP", frm.CmbOrdProdFin.Text)
+                Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                Dim limite As Date = Now.AddSeconds(30)
+                Do While (frm.BW1.IsBusy OrElse frm.dgvResumen.Rows.Count = 0) AndAlso Now < limite AndAlso avisos.Count = 0
+                    Application.DoEvents()
+                Loop
+                Assert.Empty(avisos)
+                Assert.Equal(1, frm.dgvResumen.Rows.Count)
+                Dim transito As Double = Val(Sql("SELECT SUM(CUNIDADESPENDIENTES) FROM admMovimientos WHERE CIDDOCUMENTODE=17 AND CUNIDADESPENDIENTES>0 AND CIDPRODUCTO=2").Rows(0)(0).ToString)
+                Dim r As DataGridViewRow = frm.dgvResumen.Rows(0)
+                Assert.Equal("MP001", r.Cells("Codigo").Value)
+                Assert.Equal(20.0, CDbl(r.Cells("Cantidad").Value))
+                Assert.Equal(5.0, CDbl(r.Cells("cConsumidos").Value))
+                Assert.Equal(0.0, CDbl(r.Cells("cExisten").Value))
+                Assert.Equal({10.0, 100.0}, {CDbl(r.Cells("cMaximo").Value), CDbl(r.Cells("cMinimos").Value)})
+                Assert.Equal(Math.Max(0, 20 - transito), CDbl(r.Cells("cSugerido").Value))
+
+                Llama(frm, "tstExcel_Click", frm, EventArgs.Empty)
+                Assert.Empty(avisos)
+                Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f))
+                Using xl As New ClosedXML.Excel.XLWorkbook(libro)
+                    Dim celdas = xl.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+                    Assert.Contains("Proyección de compra", celdas)
+                    Assert.Contains("MP001", celdas)
+                End Using
+                IO.File.Delete(libro)
+            End Using
+        Finally
+            BorraOrdenMrp(anterior)
+        End Try
+    End Sub
+
+    ' Regla: la órden final se escoge de las órdenes desde la inicial (orden y partida, sin la
+    ' letra de la empresa); Buscar no acepta una inicial después de la final.
+    <Fact>
+    Public Sub OrdenFinalNoPuedeSerAnteriorALaInicial()
+        AbreEmpresaDemo()
+        Dim anterior As String = SiembraOrdenMrp()
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmCmp02
+                frm.Show()
+                frm.rdbFolio.Checked = True
+                Dim escoge = Sub(cmb As ComboBox, orden As String) cmb.SelectedIndex = cmb.Items.Cast(Of DataRowView).ToList().FindIndex(Function(o) o("orden").ToString = orden)
+                Dim finales = Function() frm.CmbOrdProdFin.Items.Cast(Of DataRowView).Select(Function(o) o("orden").ToString).ToList()
+                escoge(frm.CmbOrdProdIni, "9871A01->OP")
+                Assert.Contains("9871A01->OP", finales())
+                Assert.DoesNotContain("9870A01->OP", finales())
+                escoge(frm.CmbOrdProdIni, "9870A01->OP")
+                Assert.Contains("9871A01->OP", finales())
+                escoge(frm.CmbOrdProdFin, "9870A01->OP")
+                escoge(frm.CmbOrdProdIni, "9871A01->OP")   ' la final se queda en 9870
+                frm.CmbOrdProdFin.Text = "9870A01->OP"
+                Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                Assert.Contains(avisos, Function(a) a.Contains("debe ser menor"))
+                Assert.False(frm.BW1.IsBusy)
+            End Using
+        Finally
+            BorraOrdenMrp(anterior)
+        End Try
+    End Sub
 End Class

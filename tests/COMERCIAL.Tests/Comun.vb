@@ -12,6 +12,17 @@ Module Comun
         Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
         Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
         OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        ' Cada prueba empieza con una búsqueda F3 nueva (la instancia por omisión de la prueba anterior queda cerrada).
+        Global.COMERCIAL.My.MyProject.Forms.FrmGen002_Busquedas = Nothing
+    End Sub
+
+    ' Espera (con los mensajes de las formas corriendo) a que se cumpla la condición, hasta 30 s.
+    Sub Espera(listo As Func(Of Boolean))
+        Dim limite As Date = Now.AddSeconds(30)
+        Do Until listo() OrElse Now > limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
     End Sub
 
     Function Llama(obj As Object, metodo As String, ParamArray args As Object()) As Object

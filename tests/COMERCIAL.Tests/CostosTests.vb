@@ -223,6 +223,7 @@ Public Class CostosTests
                             frm.rdbFijo.Checked = True
                             frm.dtpfechaMov.Value = Now.Date
                             frm.tsbGuardar.PerformClick()
+                            Espera(Function() frm.dgvMontos.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "G9701"))
                             Dim fila As DataGridViewRow = frm.dgvMontos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "G9701")
                             Assert.Equal("Fijo", fila.Cells(7).Value)
                             Assert.Equal(-300.0, CDbl(fila.Cells(6).Value))

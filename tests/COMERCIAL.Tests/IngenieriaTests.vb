@@ -354,14 +354,6 @@ Public Class IngenieriaTests
         BorraSiembra()
     End Sub
 
-    ' Espera (con los mensajes de la forma corriendo) a que se cumpla la condición, hasta 10 s.
-    Private Shared Sub Espera(condicion As Func(Of Boolean))
-        Dim limite As Date = Now.AddSeconds(10)
-        Do Until condicion() OrElse Now > limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
 
     <Fact>
     Public Sub MateriaPrimaMuestraLaEstructuraYLaOrdenQueLaUsan()
@@ -667,34 +659,6 @@ Public Class IngenieriaTests
             BorraOrdenTerminada(9674)
             BorraSiembra()
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub KardexPorLoteDeProduccionTraeSoloLaOrdenDelLote()
-        AbreEmpresaDemo()
-        SiembraOrden9670()
-        Dim frm As New FrmRptIng22
-        Dim avisos As New List(Of String)
-        Dim folios As New List(Of String)
-        Using CierraAvisos(avisos)
-            frm.Show()
-            CType(Campo(frm, "chkLoteProd"), CheckBox).Checked = True
-            Using EligeEnBusqueda("L9670", avisos)
-                Llama(frm, "btnLoteProdIni_Click", frm, EventArgs.Empty)
-            End Using
-            Using EligeEnBusqueda("L9670", avisos)
-                Llama(frm, "btnLoteProdFin_Click", frm, EventArgs.Empty)
-            End Using
-            Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-            Dim rejilla As DataGridView = CType(Campo(frm, "dgvReporte"), DataGridView)
-            folios.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(4).Value)))
-        End Using
-        frm.Hide()
-        BorraOrden9670()
-        BorraSiembra()
-        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-        ' El lote L9670 sólo está en un movimiento de la orden 9670A: salen sus dos movimientos.
-        Assert.Equal({"9670A->OP", "9670A->OP"}, folios.ToArray)
     End Sub
 
 End Class

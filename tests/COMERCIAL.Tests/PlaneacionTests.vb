@@ -197,6 +197,10 @@ Public Class PlaneacionTests
         Sql("DELETE FROM seguimientolog WHERE cfolio=9500 AND tipodoc='OP'")
         Dim diasCapacidad As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=14").Rows.Count = 0
         If diasCapacidad Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (14, 3, 'Dias de capacidad', 0, 101)")
+        Dim valida44 As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102").Rows.Count = 0
+        If valida44 Then Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (44, 102, 0, 0)")
+        Dim estructura As Boolean = Sql("SELECT codigo FROM estruc_producto WHERE idprodu01=1 AND padre='0'").Rows.Count = 0
+        If estructura Then Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E-PT001', 'PT001-HIJOS', 1, 77, 'ENS', 0, 1, '1', 2, 'ENSAMBLE', 1)")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmPln06
@@ -231,19 +235,13 @@ Public Class PlaneacionTests
         Assert.Equal(5D, CDec(movs.Rows(1)(1)))
         Assert.Equal(2, Sql("SELECT partida FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP' AND estado=20").Rows.Count)
         If diasCapacidad Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=14")
+        If valida44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
+        If estructura Then Sql("DELETE FROM estruc_producto WHERE idprodu01=1 AND codigo='E-PT001'")
         Sql("DELETE FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP'")
         Sql("DELETE FROM seguimientolog WHERE cfolio=9500 AND tipodoc='OP'")
         BorraOrden(9500)
     End Sub
 
-    ' Espera (con los mensajes de la forma corriendo) a que un BackgroundWorker termine su parte.
-    Private Shared Sub Espera(listo As Func(Of Boolean))
-        Dim limite As Date = Now.AddSeconds(10)
-        Do Until listo() OrElse Now > limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
 
     ' Trabajo: calendario de producción (FrmGen13): número de orden + Enter, elegir el producto;
     ' la rejilla trae el renglón planeado y la fecha de entrega.

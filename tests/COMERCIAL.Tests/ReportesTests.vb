@@ -17,14 +17,6 @@ Public Class ReportesTests
         Sql("DELETE FROM procesos WHERE clave=@p0", "P9551")
     End Sub
 
-    ' Mientras corre un BackgroundWorker de la forma, sus avisos de fin llegan por la cola de mensajes.
-    Private Shared Sub Espera(listo As Func(Of Boolean))
-        Dim limite As Date = Now.AddSeconds(60)
-        Do Until listo() OrElse Now > limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
 
     ' Trabajo: Etiquetas de un renglón del pedido (FrmVts08 pasa código y cantidad), Imprimir: la
     ' etiqueta sale en libro y PDF bajo C:\ReportesProduccion (aquí, relativo a la carpeta actual).

@@ -1,0 +1,155 @@
+Imports Xunit
+
+' Ventas, parte C (issue 8): pedidos pendientes por entregar (FrmGen10) y la captura de
+' características de un renglón (Frmvts09, abierta desde la orden de producción FrmPln06), contra
+' la empresa demo del SQL Server suplente. Folios y claves 9230-9299.
+Public Class PedidosPendientesTests
+
+    Private Shared Sub EnCulturaMx(prueba As Action)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            prueba()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+
+    ' El pedido 9230 (PT001 por 10, 6 pendientes, entrega 15/06/2030) en el estado 9233, y un
+    ' documento del concepto 1027 que reserva 4 de esa partida.
+    Private Shared Sub SiembraPedido()
+        BorraPedido()
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CTOTALUNIDADES, CUNIDADESPENDIENTES, CCANCELADO, CTEXTOEXTRA1) " &
+            "VALUES (9230, 2, 2, '', 9230, @p0, 1, 'CLIENTE DEMO SA DE CV', 10, 6, 0, 'OC-9230'), (9231, 2, 1027, '', 9231, @p0, 1, 'CLIENTE DEMO SA DE CV', 4, 0, 0, '')", New Date(2030, 6, 1))
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CFECHAEXTRA, COBSERVAMOV, CIDMOVTOORIGEN) " &
+            "VALUES (9230, 9230, 100, 1, 10, 6, @p0, 'URGENTE', 0), (9231, 9231, 100, 1, 4, 0, @p0, '', 9230)", New Date(2030, 6, 15))
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc) VALUES (9233, 'EN PRODUCCION', 'EN PRODUCCION', 'Ventas', 10)")
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo, fecha) VALUES (9230, 9233, 'Ventas', 'P', '', 1, 0, @p0)", New Date(2030, 6, 1))
+    End Sub
+
+    Private Shared Sub BorraPedido()
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (9230, 9231)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9230, 9231)")
+        Sql("DELETE FROM seguimiento WHERE cfolio=9230")
+        Sql("DELETE FROM tblconceptostk WHERE ident=9233 AND ctipodoc=10")
+    End Sub
+
+    ' Trabajo: Consultar con el tipo de pedido, el rango de entrega y el estado elegido: el libro
+    ' "Pendientes" y su PDF salen bajo C:\ReportesProduccion (aquí, relativo a la carpeta actual).
+    <Fact>
+    Public Sub ConsultarHaceElLibroDeLosPedidosPendientes()
+        AbreEmpresaDemo()
+        SiembraPedido()
+        Dim nombre As String = "PedidosPendientes" & Now.Day & "-" & Now.Month & "-" & Now.Year
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "rpt9230")
+        IO.Directory.CreateDirectory(carpeta)
+        Dim anterior As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = carpeta
+        Dim avisos As New List(Of String)
+        Try
+            ' La forma escribe la fecha del servidor en los selectores dd/MM/yyyy como texto de la cultura.
+            EnCulturaMx(Sub()
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmGen10
+                frm.Show()
+                Dim estados As DataGridView = CType(Campo(frm, "dgvTipEstatus"), DataGridView)
+                Espera(Function() estados.DataSource IsNot Nothing)
+                Assert.Empty(avisos)
+                CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
+                frm.GetType().GetField("idDocPed", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(frm, 2)
+                ' Día = mes en los límites: el filtro los pasa como texto dd/MM/yyyy.
+                CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = New Date(2030, 1, 1)
+                CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = New Date(2030, 12, 12)
+                estados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("ident").Value) = 9233).Cells("selec").Value = 1
+                Llama(frm, "tstConsulta_Click", frm, EventArgs.Empty)
+                Assert.Empty(avisos)
+            End Using
+                        End Sub)
+            Dim libros As String() = IO.Directory.GetFiles(carpeta, "*" & nombre & ".xlsx", IO.SearchOption.AllDirectories)
+            Assert.Single(libros)
+            Assert.Single(IO.Directory.GetFiles(carpeta, "*" & nombre & ".pdf", IO.SearchOption.AllDirectories))
+            Using libro As New ClosedXML.Excel.XLWorkbook(libros(0))
+                Dim hoja = libro.Worksheet("Pendientes")
+                Assert.Equal("Folio", hoja.Cell(6, 7).GetString())
+                Assert.Equal("9230", hoja.Cell(6, 8).GetString())
+                Assert.Equal("EN PRODUCCION", hoja.Cell(7, 10).GetString())
+                Assert.Equal("PT001", hoja.Cell(10, 7).GetString())
+                Assert.Equal(4.0, hoja.Cell(10, 10).GetDouble())
+                Assert.Equal("URGENTE", hoja.Cell(11, 8).GetString())
+            End Using
+        Finally
+            Environment.CurrentDirectory = anterior
+            IO.Directory.Delete(carpeta, True)
+            BorraPedido()
+        End Try
+    End Sub
+    ' PT9230 lleva existencias por característica (control 3) con la característica COLOR9230 de
+    ' valores ROJO y AZUL, y tiene estructura (la orden de producción la pide).
+    Private Shared Sub SiembraProducto()
+        BorraProducto()
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CIDUNIDADBASE, CCONTROLEXISTENCIA, CIDPADRECARACTERISTICA1, CSTATUSPRODUCTO, CTIPOPRODUCTO) VALUES (9230, 'PT9230', 'PRODUCTO POR COLOR', 1, 3, 9230, 1, 1)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, nombre, cantidad) VALUES ('0', 'PT9230', 'PT9230', 9230, 'PRODUCTO POR COLOR', 1)")
+        Sql("INSERT INTO admCaracteristicas (CIDCARACTERISTICA, CIDPADRECARACTERISTICA, CNOMBRECARACTERISTICA) VALUES (9230, 9230, 'COLOR9230')")
+        Sql("INSERT INTO admCaracteristicasValores (CIDVALORCARACTERISTICA, CIDPADRECARACTERISTICA, CVALORCARACTERISTICA, CNEMOCARACTERISTICA) VALUES (9231, 9230, 'ROJO', 'R'), (9232, 9230, 'AZUL', 'A')")
+    End Sub
+
+    Private Shared Sub BorraProducto()
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9230")
+        Sql("DELETE FROM estruc_producto WHERE idprodu01=9230")
+        Sql("DELETE FROM admCaracteristicas WHERE CIDCARACTERISTICA=9230")
+        Sql("DELETE FROM admCaracteristicasValores WHERE CIDPADRECARACTERISTICA=9230")
+    End Sub
+
+    ' Trabajo: Frmvts09 para un renglón de PT9230 abre una columna por valor de COLOR9230; se
+    ' capturan 3 rojos y 2 azules (Total 5) y Aceptar cierra el diálogo sin avisos. (Aceptar recorre
+    ' los renglones hasta RowCount-2: el único renglón de captura no pasa a lstCaracteristicas.)
+    <Fact>
+    Public Sub CaracteristicasDelRenglonSeCapturanDesdeLaOrden()
+        AbreEmpresaDemo()
+        SiembraProducto()
+        OdbConnection.lstCaracteristicas.Clear()
+        ' La opción 44 (planeación) que lee la orden al abrirse; una empresa nueva no la trae.
+        Dim sinOpcion44 As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=44").Rows.Count = 0
+        If sinOpcion44 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Validar fechas', 0, 102)")
+        Dim avisos As New List(Of String)
+        Dim columnas As String = "", total As String = ""
+        Dim dialogo As New Timer With {.Interval = 300}
+        AddHandler dialogo.Tick, Sub()
+                                     Dim f As Frmvts09 = Application.OpenForms.OfType(Of Frmvts09).FirstOrDefault()
+                                     If f Is Nothing OrElse Not f.Visible Then Return
+                                     dialogo.Stop()
+                                     Dim g As DataGridView = f.DgvValores
+                                     columnas = String.Join(",", g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+                                     g(0, 0).Value = "Producto"
+                                     g(1, 0).Value = "3"
+                                     Llama(f, "DgvValores_CellEndEdit", g, New DataGridViewCellEventArgs(1, 0))
+                                     g(2, 0).Value = "2"
+                                     Llama(f, "DgvValores_CellEndEdit", g, New DataGridViewCellEventArgs(2, 0))
+                                     total = CStr(g(3, 0).Value)
+                                     Llama(f, "ToolStripButton5_Click", f, EventArgs.Empty)
+                                 End Sub
+        Try
+            ' FrmPln06.obtenerPrd no llega aquí en Mono (lee la columna "calmacen", que se llama
+            ' "Calmacen"): se abre como lo hace su catalogoF3 para el último renglón.
+            Using t As Timer = CierraAvisos(avisos)
+                Dim f As Frmvts09 = COMERCIAL.My.MyProject.Forms.Frmvts09
+                f.renglonGrid = 0
+                f.banderaG = 0
+                f.Label1.Text = "PRODUCTO POR COLOR"
+                f.lblElimina.Visible = False
+                OdbConnection.GCampo1 = "PT9230"
+                dialogo.Start()
+                f.ShowDialog()
+                f.Dispose()
+                Assert.True(avisos.Count = 0, String.Join("|", avisos))
+                Assert.Equal("COLOR9230,ROJO,AZUL,Total", columnas)
+                Assert.Equal("5", total.Split("."c)(0))
+            End Using
+        Finally
+            dialogo.Dispose()
+            If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
+            OdbConnection.lstCaracteristicas.Clear()
+            BorraProducto()
+        End Try
+    End Sub
+End Class

@@ -202,26 +202,6 @@ Public Class AlmacenTests
         Sql("DELETE FROM tblconfiguraciontk WHERE (ident=46 AND ctipodoc=101) OR (ident=81 AND ctipodoc=106) OR (ident=42 AND ctipodoc=102) OR (ident=44 AND ctipodoc=102)")
     End Sub
 
-    ' En la búsqueda F3 elige el renglón del código, como el usuario.
-    Private Shared Function EligeEnBusqueda(codigo As String, avisos As List(Of String)) As Timer
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim f As FrmGen002_Busquedas = Application.OpenForms.OfType(Of FrmGen002_Busquedas)().FirstOrDefault()
-                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
-                               t.Stop()
-                               Dim grid As DataGridView = CType(Campo(f, "ContieneDat"), DataGridView)
-                               Dim fila = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(0).Value).Trim = codigo)
-                               If fila Is Nothing Then
-                                   avisos.Add("búsqueda sin " & codigo & ": " & grid.Rows.Count & " renglones")
-                                   f.Close()
-                                   Exit Sub
-                               End If
-                               grid.CurrentCell = fila.Cells(0)
-                               Llama(f, "SeleccionaRegistro")
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     ' Trabajo: FrmAlm05 Movimientos en automático. Se elige la orden y Gen. Mov asienta en el SDK
     ' el consumo de su materia prima y la entrega del producto terminado.

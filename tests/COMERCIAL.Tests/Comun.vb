@@ -55,4 +55,59 @@ Module Comun
         t.Start()
         Return t
     End Function
+
+    ' Corre una prueba con la cultura del programa (fechas dd/MM/yyyy).
+    Sub EnCulturaMx(prueba As Action)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            prueba()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    ' Contesta "Sí" (Yes) al primer aviso modal que pregunte y guarda su texto.
+    Function ContestaSi(avisos As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name.Contains("MessageBox") Then
+                                       Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
+                                       If si Is Nothing Then Continue For
+                                       t.Stop()
+                                       Dim texto = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                       si.PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ' En la búsqueda F3 (FrmGen002_Busquedas) elige el renglón del código, como el usuario; si en
+    ' 5 s no aparece, anota lo que hay y cierra la búsqueda.
+    Function EligeEnBusqueda(codigo As String, avisos As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        Dim vueltas As Integer = 0
+        AddHandler t.Tick, Sub()
+                               Dim f As FrmGen002_Busquedas = Application.OpenForms.OfType(Of FrmGen002_Busquedas)().FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               Dim grid As DataGridView = CType(Campo(f, "ContieneDat"), DataGridView)
+                               Dim fila = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(0).Value).Trim = codigo)
+                               vueltas += 1
+                               If fila Is Nothing AndAlso vueltas < 25 Then Exit Sub
+                               t.Stop()
+                               If fila Is Nothing Then
+                                   avisos.Add("búsqueda sin " & codigo & ": " & grid.Rows.Count & " renglones")
+                                   f.Close()
+                                   Exit Sub
+                               End If
+                               grid.CurrentCell = fila.Cells(0)
+                               Llama(f, "SeleccionaRegistro")
+                           End Sub
+        t.Start()
+        Return t
+    End Function
 End Module

@@ -100,35 +100,7 @@ Public Class CostosTests
         End Using
     End Sub
 
-    ' Corre una prueba con la cultura del programa (fechas dd/MM/yyyy).
-    Private Shared Sub EnCulturaMx(prueba As Action)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        Try
-            prueba()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
-    End Sub
 
-    ' Contesta "Sí" (Yes) al primer aviso modal que pregunte y guarda su texto.
-    Private Shared Function ContestaSi(avisos As List(Of String)) As Timer
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name.Contains("MessageBox") Then
-                                       Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
-                                       If si Is Nothing Then Continue For
-                                       t.Stop()
-                                       Dim texto = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
-                                       si.PerformClick()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     ' Trabajo, como usuario: menú Costos > "Centro de costo producción" abre FrmCos15 con
     ' sTipoCentro "PROD"; código, descripción y un proceso del combo, Guardar. Luego Eliminar.

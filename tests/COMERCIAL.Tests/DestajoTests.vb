@@ -111,23 +111,6 @@ Public Class DestajoTests
         Assert.Equal("", CType(Campo(frm, "lblSelect"), Label).Text)
     End Sub
 
-    ' Contesta Sí al primer MsgBox de pregunta (copia de CostosTests).
-    Private Shared Function ContestaSi(avisos As List(Of String)) As Timer
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
-                                   If f.GetType().Name.Contains("MessageBox") AndAlso si IsNot Nothing Then
-                                       t.Stop()
-                                       Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
-                                       si.PerformClick()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     ' Guardar la etiqueta del cupón productivo (Id 1) escribe los textos de la rejilla en Col1..Col11.
     <Fact>

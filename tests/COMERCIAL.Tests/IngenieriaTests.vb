@@ -285,30 +285,6 @@ Public Class IngenieriaTests
         BorraSiembra()
     End Sub
 
-    ' En la búsqueda F3 (FrmGen002_Busquedas) elige el renglón del código, como el usuario; si en
-    ' 5 s no aparece, anota lo que hay y cierra la búsqueda.
-    Private Shared Function EligeEnBusqueda(codigo As String, avisos As List(Of String)) As Timer
-        Dim t As New Timer With {.Interval = 200}
-        Dim vueltas As Integer = 0
-        AddHandler t.Tick, Sub()
-                               Dim f As FrmGen002_Busquedas = Application.OpenForms.OfType(Of FrmGen002_Busquedas)().FirstOrDefault()
-                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
-                               Dim grid As DataGridView = CType(Campo(f, "ContieneDat"), DataGridView)
-                               Dim fila = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(0).Value).Trim = codigo)
-                               vueltas += 1
-                               If fila Is Nothing AndAlso vueltas < 25 Then Exit Sub
-                               t.Stop()
-                               If fila Is Nothing Then
-                                   avisos.Add("búsqueda sin " & codigo & ": " & grid.Rows.Count & " renglones")
-                                   f.Close()
-                                   Exit Sub
-                               End If
-                               grid.CurrentCell = fila.Cells(0)
-                               Llama(f, "SeleccionaRegistro")
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     ' Producto terminado 9603 (estructura óptima, operación 9603) con un componente 9604 de costo estándar 5.
     Private Shared Sub SiembraEstructura()

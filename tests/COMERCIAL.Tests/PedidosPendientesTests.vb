@@ -5,15 +5,6 @@ Imports Xunit
 ' la empresa demo del SQL Server suplente. Folios y claves 9230-9299.
 Public Class PedidosPendientesTests
 
-    Private Shared Sub EnCulturaMx(prueba As Action)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        Try
-            prueba()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
-    End Sub
 
 
     ' El pedido 9230 (PT001 por 10, 6 pendientes, entrega 15/06/2030) en el estado 9233, y un

@@ -72,16 +72,6 @@ Public Class PlaneacionTests
         Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio=@p0", folio)
     End Sub
 
-    ' Corre una prueba con la cultura del programa (fechas dd/MM/yyyy en transacciodocto.fecha).
-    Private Shared Sub EnCulturaMx(prueba As Action)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        Try
-            prueba()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
-    End Sub
 
     ' Trabajo: Reporte de estatus (FrmRpEst02), selección libre de una orden, Generar.
     <Fact>

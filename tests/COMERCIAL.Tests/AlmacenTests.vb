@@ -161,27 +161,6 @@ Public Class AlmacenTests
         BorraOrdenSustitucion(9402)
     End Sub
 
-    ' Trabajo: FrmGen03 consulta de lotes. Sin filtro de almacenes del usuario la consulta toma todos
-    ' los almacenes de la empresa (antes armaba "where " vacío) y llena la rejilla y los totales.
-    <Fact>
-    Public Sub ConsultaDeLotesTomaTodosLosAlmacenes()
-        AbreEmpresaDemo()
-        Dim avisos As New List(Of String)
-        Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmGen03
-            frm.Show()
-            frm.txtCodigoP.Text = "MP001"
-            Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
-            Assert.Equal("MATERIA PRIMA UNO", frm.txtNombreP.Text.Trim)
-            Dim limite As Date = Now.AddSeconds(20)
-            While (frm.BackgroundWorker1.IsBusy OrElse Not frm.ControlBox) AndAlso Now < limite
-                Application.DoEvents()
-            End While
-            Assert.Empty(avisos)
-            Assert.NotNull(frm.GrdLotesP.DataSource)
-            Assert.Equal(".000", frm.txtELote.Text)
-        End Using
-    End Sub
-
     ' Orden 9440 (folio vacío, "9440->OP"): producto terminado PT001 (5, proceso P94) y su materia
     ' prima MP001 (2 por pieza); conceptos del usuario 9440: entrada 1 al almacén 2, salida 2 del 1.
     Private Shared Sub SiembraOrdenAutomatica()

@@ -542,9 +542,8 @@ Partial Public Class ClsFuncionesSDK
                     End If
 
                     ' Enmienda: los costos de producción (tblmovcostos) y el enlace con la planeación (tblplaneamov) leen columnas de las
-                    ' rejillas de producción; una factura de venta (tipo 4, FrmVts07) no las tiene: su "codigo" es el código del producto
-                    ' Enmienda: tampoco en rejillas sin esas columnas (FrmAlm05: DgvSalidas/DgvEntradas no tienen Orden ni Codigo2Auto).
-                    If tipoDoc <> "4" AndAlso DgvMovimiento.Columns.Contains("Orden") Then
+                    ' rejillas de producción (Orden, Codigo2Auto…); las rejillas sin ellas (factura de FrmVts07, FrmAlm05) no las llevan.
+                    If DgvMovimiento.Columns.Contains("Orden") Then
                     If DgvMovimiento.ColumnCount >= 3 Then
                         Dim exi As Integer
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then

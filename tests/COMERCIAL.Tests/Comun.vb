@@ -40,14 +40,19 @@ Module Comun
     Function Sql(texto As String, ParamArray valores As Object()) As DataTable
         Return ClsFuncionesTK.ConsultaParametros(texto, valores)
     End Function
+    ' El texto de un aviso modal (MsgBox) de Mono; si no lo expone, su título.
+    Function TextoDelAviso(f As Form) As String
+        Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(texto Is Nothing, f.Text, CStr(texto.GetValue(f)))
+    End Function
+
     ' Cierra los avisos modales (MsgBox) y guarda su texto; un error atrapado por la forma aparece aquí.
     Function CierraAvisos(avisos As List(Of String)) As Timer
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If f.GetType().Name.Contains("MessageBox") Then
-                                       Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                       avisos.Add(TextoDelAviso(f))
                                        f.Close()
                                    End If
                                Next
@@ -76,8 +81,7 @@ Module Comun
                                        Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
                                        If si Is Nothing Then Continue For
                                        t.Stop()
-                                       Dim texto = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                                       avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                       avisos.Add(TextoDelAviso(f))
                                        si.PerformClick()
                                    End If
                                Next

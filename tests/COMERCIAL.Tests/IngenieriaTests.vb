@@ -201,8 +201,7 @@ Public Class IngenieriaTests
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If Not f.GetType().Name.Contains("MessageBox") Then Continue For
                                    Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
-                                   Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                   avisos.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                   avisos.Add(TextoDelAviso(f))
                                    If si Is Nothing Then f.Close() Else si.PerformClick()
                                Next
                            End Sub

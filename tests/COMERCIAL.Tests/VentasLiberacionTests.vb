@@ -28,8 +28,7 @@ Public Class VentasLiberacionTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If f.GetType().Name.Contains("MessageBox") Then
-                                       Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                       Dim s As String = If(texto Is Nothing, f.Text, CStr(texto.GetValue(f)))
+                                       Dim s As String = TextoDelAviso(f)
                                        avisos.Add(s)
                                        If s.Contains(pregunta) Then f.DialogResult = respuesta Else f.Close()
                                    End If

@@ -32,7 +32,7 @@ Public Class FrmPrincipal
         "G|M20000|Compras", "I|M20001|Órden de compra|FrmCmp01", "I|M20002|Liberación de MRP|FrmCmp02", "I|M50004|Devolución de compras", "I|M50007|Valorar entrada por compra",
         "G|M30000|Planeación", "I|M30001|Asignación de Recursos|FrmPln02", "I|M30002|Pizarron Electrónico|FrmPln03", "I|M32004|Orden de producción|FrmPln06",
         "I|M30003|Pedidos Agrupados|FRMPLN04", "I|M30004|Agrupación de Órdenes de Producción|FRMPLN05", "I|M30005|Bitacora de Producción|FrmGen09",
-        "I|M30006|Consulta de lotes de producción|FrmGen03", "I|M30007|Proceso avance Órdenes de producción|FrmGen28", "I|M30008|Visualizador gráfico|FrmGen29",
+        "I|M30006|Consulta de lotes de producción|FrmGen03", "I|M30007|Proceso avance Órdenes de producción|FrmGen28", "I|M30008|Visualizador gráfico|FrmGen29", "I|M30009|Servicios de la orden de producción|FrmGen29_servicios",
         "G|M40000|Almacén", "I|M40001|Salidas|FrmAmp01|Salida", "I|M40002|Entradas|FrmApt01|Entrada", "I|M40003|Devoluciones|FrmApt01|Devolucion",
         "I|M40004|Sustitución de M.P|FrmAmp02", "I|M40005|Autorizar Excedentes M.P/P.T|FrmAmp04", "I|M40006|Sustitución de Mezclas|FrmAmp03",
         "I|M40007|Sustitutos múltiples|FrmAmp05", "I|M40008|Movimientos en automático|FrmAlm05", "I|M40009|Distribución de Inventario ->>Salidas|FrmAlm06",

@@ -385,4 +385,87 @@ Public Class CostosTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9743")
     End Sub
 
+    ' Trabajo (FrmCos14): F3 del gasto G9760 trae su asignación guardada (centro CC9760 al 100%);
+    ' Eliminar borra todas las asignaciones del gasto. Guardar no escribe nada (su ciclo está vacío).
+    <Fact>
+    Public Sub AsignacionDeGastoSeConsultaYSeElimina()
+        AbreEmpresaDemo()
+        BorraAsignacion()
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9760, 'C9760', 'PROCESO 9760')")
+        Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, tipogasto, tipo) VALUES ('G9760', 'LUZ 9760', 'GIF', 'F')")
+        Sql("INSERT INTO tblConcepgastostks (codconcep, nomconcep, idproceso) VALUES ('CC9760', 'CENTRO 9760', 9760)")
+        Sql("INSERT INTO tblAsignaGto (idcentro, idgasto, porcentaje) SELECT c.idconcepto, g.idgtoext, 100 FROM tblConcepgastostks c, tblgextras g WHERE c.codconcep = 'CC9760' AND g.codgtoext = 'G9760'")
+        Dim avisos As New List(Of String)
+        Using t As Timer = EligeEnBusqueda("G9760", avisos), t2 As Timer = ContestaSi(avisos), t3 As Timer = CierraAvisos(avisos), frm As New FrmCos14
+            frm.Show()
+            frm.bttnCodigo.PerformClick()
+            Assert.Equal("LUZ 9760", frm.txtNombreP.Text.Trim)
+            Dim fila As DataGridViewRow = frm.DgvGastos.Rows(0)
+            Assert.Equal("CC9760", fila.Cells(0).Value)
+            Assert.Equal("PROCESO 9760", fila.Cells(2).Value)
+            Assert.Equal(100.0, CDbl(fila.Cells(3).Value))
+            Assert.Equal(100.0, CDbl(frm.txtTotal.Text))
+            frm.tstGrafico.PerformClick()
+            Assert.Equal("", frm.txtCodigoP.Text)
+        End Using
+        Assert.Equal({"Deseas eliminar la asignación del gasto con sus centros de costos"}, avisos)
+        Assert.Equal(0, Sql("SELECT 1 FROM tblAsignaGto a INNER JOIN tblgextras g ON a.idgasto = g.idgtoext WHERE g.codgtoext = 'G9760'").Rows.Count)
+        BorraAsignacion()
+    End Sub
+
+    Private Shared Sub BorraAsignacion()
+        Sql("DELETE FROM tblAsignaGto WHERE idgasto IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = 'G9760')")
+        Sql("DELETE FROM tblConcepgastostks WHERE codconcep = 'CC9760'")
+        Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9760'")
+        Sql("DELETE FROM procesos WHERE id_pross = 9760")
+    End Sub
+
+    ' Trabajo (FrmCos12): la captura de costos iniciales lista MP9750 bajo su valor de clasificación
+    ' 9751; Aceptar guarda 4 como costo de marzo de 2030. Cálculo promedia la existencia inicial
+    ' (10 a 4) con la compra del mes (30 a 8): 280 / 40 = 7 queda en tblcostoclasif.costoper3.
+    <Fact>
+    Public Sub CostoMensualPorClasificacionPromediaCompras()
+        AbreEmpresaDemo()
+        BorraCostoClasif()
+        SiembraProducto(9750, "MP9750", "MATERIA CLASIFICADA")
+        Sql("UPDATE admProductos SET CIDVALORCLASIFICACION4 = 9751 WHERE CIDPRODUCTO = 9750")
+        Sql("INSERT INTO admClasificacionesValores (CIDVALORCLASIFICACION, CIDCLASIFICACION, CCODIGOVALORCLASIFICACION, CVALORCLASIFICACION) VALUES (9751, 28, 'CL9751', 'CLASIF 9751')")
+        Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, ctipodoc) VALUES (71, 3, 'nivel', 102), (72, 99, 'MP-9751-2_', 102)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CPRECIOCAPTURADO, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (9750, 9750, 34, 9750, 10, 5, 1, 1, @p0), (9751, 9751, 19, 9750, 30, 8, 1, 1, @p1)", New Date(2030, 2, 15), New Date(2030, 3, 10))
+        Dim avisos As New List(Of String)
+        Dim cultura As Globalization.CultureInfo = Globalization.CultureInfo.DefaultThreadCurrentCulture
+        ' El cálculo corre en el BackgroundWorker: su hilo también lleva la cultura del programa.
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            EnCulturaMx(Sub()
+                            Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12
+                                frm.Show()
+                                Assert.Equal("CL9751", frm.dgvValorClasif.Item(1, 0).Value)
+                                frm.nudAnio.Value = 2030
+                                frm.cmbMes.SelectedIndex = 2
+                                Assert.Equal("MP9750", frm.dgvMp.Item(1, 1).Value)
+                                frm.dgvMp.Item(2, 1).Value = "4"
+                                frm.tsbAceptarSerieDev.PerformClick()
+                                Assert.Equal("Costos iniciales guardados", frm.LblInfo.Text)
+                                frm.ToolStripButton1.PerformClick()
+                                Espera(Function() frm.tsMenu.Enabled AndAlso Not frm.bgwProgress.IsBusy)
+                                Assert.Equal("El cálculo del costo del mes terminó", frm.LblInfo.Text)
+                            End Using
+                        End Sub)
+        Finally
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = cultura
+        End Try
+        Assert.Empty(avisos)
+        Assert.Equal(7D, CDec(Sql("SELECT costoper3 FROM tblcostoclasif WHERE idproducto = 9750 AND anioperiod = 2030")(0)(0)))
+        BorraCostoClasif()
+    End Sub
+
+    Private Shared Sub BorraCostoClasif()
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9750, 9751)")
+        Sql("DELETE FROM tblcostoclasif WHERE idproducto = 9750")
+        Sql("DELETE FROM tblconfiguraciontk WHERE ident IN (71, 72) AND ctipodoc = 102")
+        Sql("DELETE FROM admClasificacionesValores WHERE CIDVALORCLASIFICACION = 9751")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9750")
+    End Sub
+
 End Class

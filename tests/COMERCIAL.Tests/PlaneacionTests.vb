@@ -298,4 +298,40 @@ Public Class PlaneacionTests
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9530")
         Sql("DELETE FROM seguimiento WHERE cfolio=9530")
     End Sub
+    ' Trabajo: servicios de la orden (FrmGen29_servicios): F3 de la orden 9600, servicio por unidad
+    ' (gasto extra de producción, 2 por pieza de 5), Aceptar, Guardar; luego Eliminar y Guardar.
+    <Fact>
+    Public Sub ServiciosDeLaOrdenSeGuardanYSeEliminan()
+        AbreEmpresaDemo()
+        SiembraOrden(9600)
+        Sql("DELETE FROM tblgextras WHERE codgtoext='SRV9600'")
+        Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, iunigtoext) VALUES ('SRV9600', 'MAQUILA PINTURA', 1)")
+        Dim avisos As New List(Of String)
+        Using frm As New FrmGen29_servicios
+            frm.Show()
+            Using t As Timer = EligeEnBusqueda("9600->OP", avisos)
+                Llama(frm, "btnProd_Click", frm, EventArgs.Empty)
+            End Using
+            Llama(frm, "tstServUnid_Click", frm, EventArgs.Empty)
+            Using t As Timer = EligeEnBusqueda("SRV9600", avisos)
+                Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.Equal("PZA", CType(Campo(frm, "TxtUnidMed"), TextBox).Text)
+            CType(Campo(frm, "txtUnidad"), TextBox).Text = "2"
+            Assert.Equal("10", CType(Campo(frm, "txtCantidadServ"), TextBox).Text)
+            Llama(frm, "tlbAceptar_Click", frm, EventArgs.Empty)
+            Llama(frm, "tstguardar_Click", frm, EventArgs.Empty)
+            Assert.Empty(avisos)
+            Dim fila As DataRow = Sql("SELECT padre, cantidad, cantidad_u, unidad FROM planea_produccion WHERE orden=9600 AND seccion=7 AND codigo='SRV9600'").Rows(0)
+            Assert.Equal({"PT001", "10", "2", "1"}, {CStr(fila(0)), CDec(fila(1)).ToString("0"), CDec(fila(2)).ToString("0"), CStr(fila(3))})
+            Dim grid As DataGridView = CType(Campo(frm, "dgvServicios"), DataGridView)
+            Assert.Equal("PRODUCCION", grid.Rows(0).Cells("colTipo").Value)
+            Llama(frm, "dgvServicios_CellContentClick", grid, New DataGridViewCellEventArgs(1, 0))
+            Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+            Llama(frm, "tstguardar_Click", frm, EventArgs.Empty)
+            Assert.Equal(0, Sql("SELECT ident FROM planea_produccion WHERE orden=9600 AND seccion=7").Rows.Count)
+        End Using
+        Sql("DELETE FROM tblgextras WHERE codgtoext='SRV9600'")
+        BorraOrden(9600)
+    End Sub
 End Class

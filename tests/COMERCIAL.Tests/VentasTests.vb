@@ -153,6 +153,9 @@ Public Class VentasTests
     End Sub
 
     Private Shared Sub BorraEmbarque(folio As Integer)
+        ' la factura o remisión dada de alta: su partida viene del movimiento del pedido
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admMovimientos WHERE CIDMOVTOORIGEN=@p0)", folio)
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVTOORIGEN=@p0", folio)
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CREFERENCIA='Alta RenvoRo' AND CIDCONCEPTODOCUMENTO=4)")
         Sql("DELETE FROM admDocumentos WHERE CREFERENCIA='Alta RenvoRo' AND CIDCONCEPTODOCUMENTO=4")
         Sql("DELETE FROM Mov_embarque WHERE folio=@p0", folio)
@@ -208,6 +211,108 @@ Public Class VentasTests
             Threading.Thread.CurrentThread.CurrentCulture = cultura
             BorraEmbarque(9201)
             Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=4", noFolio)
+        End Try
+    End Sub
+
+    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión) y da de alta la
+    ' remisión del embarque con el SDK, como la factura.
+    <Fact>
+    Public Sub RemisionDelEmbarqueSeDaDeAltaEnElHost()
+        AbreEmpresaDemo()
+        SiembraEmbarque(9402)
+        Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=5").Rows(0)(0)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Try
+            EnCulturaMx(Sub()
+                            OdbConnection.tipoMovimiento = "Remisiones"
+                            Dim frm As New FrmVts07
+                            frm.Show()
+                            Espera(frm, 2)
+                            Assert.Equal("Remisión", CType(Campo(frm, "cmbTipo"), ComboBox).Text)
+                            Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
+                            dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9402").Cells("Column4").Value = True
+                            Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                            Espera(frm, 3)
+                            Dim folio As String = CType(Campo(frm, "lblFolio"), Label).Text
+                            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                            Espera(frm, 1)
+                            Assert.Contains("El registro se grabo correctamente", avisos)
+                            Dim remision As DataTable = Sql("SELECT M10.CUNIDADES, M10.CIDMOVIMIENTO, M8.CIDDOCUMENTODE FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=5 AND M8.CFOLIO=@p0", CDbl(folio))
+                            Assert.Equal(1, remision.Rows.Count)
+                            Assert.Equal(5, CInt(remision.Rows(0)(0)))
+                            Assert.Equal(6, CInt(remision.Rows(0)(2)))
+                            ' la partida del embarque apunta al movimiento de la remisión
+                            Assert.Equal(CInt(remision.Rows(0)(1)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9402).Rows(0)(0)))
+                            frm.Close()
+                        End Sub)
+        Finally
+            t.Stop()
+            OdbConnection.tipoMovimiento = "Facturas"
+            BorraEmbarque(9402)
+            Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=5", noFolio)
+        End Try
+    End Sub
+
+    ' Pedido abierto en el host (admDocumentos/admMovimientos) en seguimiento (estado 20) con la fecha del cliente.
+    Private Shared Sub SiembraPedido(folio As Integer)
+        BorraPedido(folio)
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CIDAGENTE, CUNIDADESPENDIENTES, CCANCELADO) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV', 1, 10, 0)", folio, Today)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CFECHAEXTRA) VALUES (@p0, @p0, 1, 1, 1, 10, 10, 100, @p1)", folio, Today.AddDays(10))
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida) VALUES (@p0, 20, 'Ventas', '', '', 0)", folio)
+        Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc) VALUES (@p0, @p0, @p1, 0)", folio, Today.AddDays(10))
+        Sql("INSERT INTO tblconfiguraciontk (ident, validar, ctipodoc) VALUES (15, 0, 101)")
+    End Sub
+
+    Private Shared Sub BorraPedido(folio As Integer)
+        Sql("DELETE FROM log_entregas_parciales WHERE FPEDIDO=@p0", folio)
+        Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", folio)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", folio)
+        Sql("DELETE FROM fecha_cliente WHERE cfolio=@p0", folio)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", folio)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", folio)
+        Sql("DELETE FROM tblconfiguraciontk WHERE ident=15 AND ctipodoc=101")
+    End Sub
+
+    ' El pedido de 10 piezas se reparte en dos entregas (4 y 6) con "Crear Entrega Parcial" y "Guardar Entregas".
+    <Fact>
+    Public Sub EntregasParcialesDelPedidoSeGuardanEnLaBitacora()
+        AbreEmpresaDemo()
+        SiembraPedido(9401)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Try
+            EnCulturaMx(Sub()
+                            Dim frm As New FrmVts03
+                            frm.Show()
+                            ' la carga vuelve a llenar las partidas al terminar BackgroundWorker2 (200 ms) y luego
+                            ' lee las entregas de la partida en BackgroundWorker3
+                            Dim recargo As Boolean = False
+                            AddHandler CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() recargo = True
+                            Dim entregas As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker3"), ComponentModel.BackgroundWorker)
+                            Comun.Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
+                            Assert.Equal("9401", CStr(CType(Campo(frm, "dgvPedidos"), DataGridView).CurrentRow.Cells("folioP").Value))
+                            Assert.Equal("10.00", CType(Campo(frm, "txtDCantSur"), TextBox).Text)
+                            For Each parte In {New With {.cant = "4", .dias = 5}, New With {.cant = "6", .dias = 12}}
+                                CType(Campo(frm, "dtpDFechaEP"), DateTimePicker).Value = Today.AddDays(parte.dias)
+                                CType(Campo(frm, "txtDCantPar"), TextBox).Text = parte.cant
+                                Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
+                            Next
+                            Llama(frm, "tstGuardarCambiosEP_Click", frm, EventArgs.Empty)
+                            Comun.Espera(Function() CByte(Campo(frm, "datCargados")) = 6)
+                            frm.Close()
+                        End Sub)
+            Assert.Empty(avisos)
+            Dim log As DataTable = Sql("SELECT CANTIDAD, FECHANUE, IDMOV FROM log_entregas_parciales WHERE FPEDIDO=@p0 ORDER BY FECHANUE", 9401)
+            Assert.Equal(2, log.Rows.Count)
+            Assert.Equal(4D, CDec(log.Rows(0)(0)))
+            Assert.Equal(Today.AddDays(12), CDate(log.Rows(1)(1)))
+            Assert.Equal(9401, CInt(log.Rows(1)(2)))
+            ' la partida del pedido queda marcada con entregas parciales
+            Assert.Equal(1, CInt(Sql("SELECT CIMPORTEEXTRA2 FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9401).Rows(0)(0)))
+        Finally
+            t.Stop()
+            BorraPedido(9401)
         End Try
     End Sub
 End Class

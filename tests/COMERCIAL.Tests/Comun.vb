@@ -51,7 +51,8 @@ Module Comun
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name.Contains("MessageBox") Then
+                                   ' Una pregunta que un ContestaSi aún espera es suya.
+                                   If f.GetType().Name.Contains("MessageBox") AndAlso Not (BotonSi(f) IsNot Nothing AndAlso esperanPregunta.Any(Function(c) c.Enabled)) Then
                                        avisos.Add(TextoDelAviso(f))
                                        f.Close()
                                    End If
@@ -78,7 +79,7 @@ Module Comun
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If f.GetType().Name.Contains("MessageBox") Then
-                                       Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
+                                       Dim si As Button = BotonSi(f)
                                        If si Is Nothing Then Continue For
                                        t.Stop()
                                        avisos.Add(TextoDelAviso(f))
@@ -86,8 +87,15 @@ Module Comun
                                    End If
                                Next
                            End Sub
+        esperanPregunta.Add(t)
         t.Start()
         Return t
+    End Function
+
+    Private ReadOnly esperanPregunta As New List(Of Timer)
+
+    Private Function BotonSi(f As Form) As Button
+        Return f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
     End Function
 
     ' En la búsqueda F3 (FrmGen002_Busquedas) elige el renglón del código, como el usuario; si en

@@ -20,7 +20,7 @@ Partial Public Class FRMPLN05
 
     Private Sub FRMPLN05_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.ICLSConfiguraControl.InicializaForm(Me, "Agrupacion de Órdenes de Producción")
-        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Cargando Información", MsgBoxStyle.Information)
+        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Cargando Información", CLSLlenaControl.msgIcono.INFORMACION)
         Me.ICLSLlenaControl.BloqueaControl(Me, True)
         Operacion = e_Carga
         ExError = ""
@@ -56,7 +56,8 @@ Partial Public Class FRMPLN05
                                                        "(MGW10010 M10 INNER JOIN MGW10005 M5 ON (M10.cidprodu01=M5.cidprodu01)) INNER JOIN (seguimiento SE INNER JOIN MGW10008 M8 ON (M8.cfolio=SE.cfolio AND SE.estado=20 AND M8.ciddocum02=2)) ON (M10.ciddocum01=M8.ciddocum01)",
                                                        "ORDER BY M8.cfolio", TipoConexion.Local).Tables(0)
             Else
-                dttDatos = ICLSdevuelveDTS.DevuelveDTS("M8.CFOLIO folio, M8.CFECHA fecha, M8.CRAZONSOCIAL cliente, M5.CCODIGOPRODUCTO codigo, M5.CNOMBREPRODUCTO nombre, M10.CUNIDADES unidades, M10.CIDMOVIMIENTO MOVIMIENTO",
+                ' el movimiento como numeric, igual que cidmovim01 en FoxPro (getPedidosAgrupados lo lee como Decimal)
+                dttDatos = ICLSdevuelveDTS.DevuelveDTS("M8.CFOLIO folio, M8.CFECHA fecha, M8.CRAZONSOCIAL cliente, M5.CCODIGOPRODUCTO codigo, M5.CNOMBREPRODUCTO nombre, M10.CUNIDADES unidades, CONVERT(numeric(18,0), M10.CIDMOVIMIENTO) MOVIMIENTO",
                                                        "(admMovimientos M10 INNER JOIN admProductos M5 ON (M10.CIDPRODUCTO=M5.CIDPRODUCTO)) INNER JOIN (seguimiento SE INNER JOIN admDocumentos M8 ON (M8.CFOLIO=SE.cfolio AND SE.estado=20 AND M8.CIDDOCUMENTODE=2)) ON (M10.CIDDOCUMENTO=M8.CIDDOCUMENTO)",
                                                        "ORDER BY M8.CFOLIO", TipoConexion.Local).Tables(0)
             End If
@@ -71,11 +72,11 @@ Partial Public Class FRMPLN05
 
     Private Sub BW_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW.RunWorkerCompleted
         If ExError <> "" Then
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, MsgBoxStyle.Exclamation)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
         ElseIf Operacion = e_Guarda Then
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Se agruparon las órdenes en la orden " & grupoGuardar, MsgBoxStyle.Information)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Se agruparon las órdenes en la orden " & grupoGuardar, CLSLlenaControl.msgIcono.INFORMACION)
         ElseIf Operacion = e_Elimina Then
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Se eliminó la agrupación " & folioPedido, MsgBoxStyle.Information)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Se eliminó la agrupación " & folioPedido, CLSLlenaControl.msgIcono.INFORMACION)
         Else
             Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes)
         End If
@@ -101,22 +102,24 @@ Partial Public Class FRMPLN05
             dgvPedidos.Rows.Add(fila("folio").ToString.Trim, CDate(fila("fecha")).ToString("dd/MM/yyyy"), fila("cliente").ToString.Trim)
         Next
         toolStripSeparatorOpciones.Visible = True
+        tsbAceptar.Visible = True
         tsbCancelar.Visible = False
         tsbEditar.Visible = False
-        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Seleccione las partidas a agrupar.", MsgBoxStyle.Information)
+        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Seleccione las partidas a agrupar.", CLSLlenaControl.msgIcono.INFORMACION)
     End Sub
 
     'editar: la agrupacion abierta se puede modificar o eliminar
     Private Sub tsbEditar_Click(sender As Object, e As EventArgs) Handles tsbEditar.Click
         If folioPedido = "" Then folioPedido = txtFolio.Text.Trim
         If folioPedido = "" Then
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de abrir una agrupación", MsgBoxStyle.Exclamation)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de abrir una agrupación", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
             Exit Sub
         End If
         For Each row As DataGridViewRow In dgvDetalles.Rows
             row.Cells("Agregar").ReadOnly = False
         Next
         toolStripSeparatorOpciones.Visible = True
+        tsbAceptar.Visible = True
         tsbCancelar.Visible = True
     End Sub
 
@@ -159,18 +162,18 @@ Partial Public Class FRMPLN05
 
     Private Sub tsbAceptar_Click(sender As Object, e As EventArgs) Handles tsbAceptar.Click
         If dgvAgrupado.Rows.Count = 0 OrElse Not dttTodosPedidos.Columns.Contains("Agregar") Then
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de definir una agrupación.", MsgBoxStyle.Exclamation)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de definir una agrupación.", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
             Exit Sub
         End If
         Dim marcados As DataRow() = dttTodosPedidos.Select("Agregar=true")
         If marcados.Any(Function(r) CDate(r("fecha")).Date > dtpFechaEnt.Value.Date) Then
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Ningún Movimiento puede tener una fecha mayor a la de la fecha de entrega.", MsgBoxStyle.Exclamation)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Ningún Movimiento puede tener una fecha mayor a la de la fecha de entrega.", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
             Exit Sub
         End If
         movimientosGuardar = marcados.Select(Function(r) CDec(r("MOVIMIENTO"))).ToList
         'la orden agrupada toma el folio del primer pedido, o el de la agrupacion abierta
         grupoGuardar = If(folioPedido <> "", folioPedido, marcados.Min(Function(r) Val(r("folio").ToString)).ToString)
-        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", MsgBoxStyle.Information)
+        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", CLSLlenaControl.msgIcono.INFORMACION)
         Me.ICLSLlenaControl.BloqueaControl(Me, True)
         Operacion = e_Guarda
         ExError = ""
@@ -179,7 +182,7 @@ Partial Public Class FRMPLN05
 
     Private Sub tsbCancelar_Click(sender As Object, e As EventArgs) Handles tsbCancelar.Click
         If folioPedido = "" Then
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de abrir una agrupación", MsgBoxStyle.Exclamation)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de abrir una agrupación", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
             Exit Sub
         End If
         If MsgBox("¿Eliminar la agrupación " & folioPedido & "?", CInt(vbYesNo + vbDefaultButton2)) = 6 Then

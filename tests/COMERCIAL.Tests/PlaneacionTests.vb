@@ -264,40 +264,58 @@ Public Class PlaneacionTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9550")
     End Sub
 
-    ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo lista el pedido abierto 9530 y, al
-    ' elegirlo, su partida. (Marcarla y Aceptar no llega: getPedidosAgrupados, código dado, falla.)
+    ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo, marcar la partida de PT001 de los
+    ' pedidos 9628 (3 piezas) y 9629 (4): una fila agrupada de 7 con su componente; Aceptar los
+    ' agrupa en la orden 9628 (movdestino de sus renglones del plan).
     <Fact>
-    Public Sub AgrupacionListaElPedidoAbierto()
+    Public Sub AgrupacionDeDosPedidosDelMismoProductoSeGuarda()
         AbreEmpresaDemo()
-        Sql("DELETE FROM planea_produccion WHERE orden=9530")
-        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=9530")
-        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9530")
-        Sql("DELETE FROM seguimiento WHERE cfolio=9530")
-        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (9530, 2, 9530, @p0, 'CLIENTE 9530')", New Date(2030, 1, 10))
-        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (9530, 9530, 1, 4)")
-        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9530, 20, 'P', '')")
-        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc) VALUES ('0', 'PT001', 1, 1, 9530, '', 9530, 0, 'P', '')")
+        BorraPedidos()
+        For Each folio As Integer In {9628, 9629}
+            Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, folio - 9625)
+            Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 20, 'P', '')", folio)
+            Sql("INSERT INTO planea_produccion (padre, codigo, producto, idprodu01, seccion, sufijo, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc, cnombrep01, totalprod, proceso) " &
+                "VALUES ('0', 'PT001', 'PT001', 1, 1, 1, @p0, '', @p0, 0, 'P', '', 'PRODUCTO TERMINADO UNO', @p1, '')", folio, folio - 9625)
+        Next
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN05
             frm.Show()
-            Espera(Function() CType(Campo(frm, "dttDatos"), DataTable).Rows.Count > 0)
-            Espera(Function() Not CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker).IsBusy)
+            Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker)
+            Espera(Function() CType(Campo(frm, "dttDatos"), DataTable).Rows.Count > 0 AndAlso Not bw.IsBusy)
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Assert.True(CType(Campo(frm, "tsbAceptar"), ToolStripButton).Available)
             Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
-            Dim fila As DataGridViewRow = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "9530")
-            pedidos.CurrentCell = fila.Cells(0)
-            Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
             Dim detalles As DataGridView = CType(Campo(frm, "dgvDetalles"), DataGridView)
-            Assert.Equal("CLIENTE 9530", fila.Cells(2).Value)
-            Assert.Equal("PT001", detalles.Rows(0).Cells(0).Value)
-            Assert.Equal(4D, CDec(detalles.Rows(0).Cells(3).Value))
+            For Each folio As String In {"9628", "9629"}
+                pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio).Cells(0)
+                Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
+                detalles.Rows(0).Cells("Agregar").Value = True
+            Next
+            Dim agrupado As DataGridView = CType(Campo(frm, "dgvAgrupado"), DataGridView)
+            Dim componentes As DataGridView = CType(Campo(frm, "dgvComponentes"), DataGridView)
             Assert.Empty(avisos)
+            Assert.Equal(1, agrupado.Rows.Count)
+            Assert.Equal("9628, 9629", agrupado.Rows(0).Cells(0).Value)
+            Assert.Equal(7D, CDec(agrupado.Rows(0).Cells(3).Value))
+            Assert.Equal("PT001", componentes.Rows(0).Cells(0).Value)
+            Assert.Equal(7D, CDec(componentes.Rows(0).Cells(2).Value))
+            CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value = New Date(2030, 1, 15)
+            Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+            Espera(Function() Not bw.IsBusy AndAlso agrupado.Rows.Count = 0)
+            Assert.Equal("Se agruparon las órdenes en la orden 9628", CType(Campo(frm, "lblMensajes"), Label).Text)
         End Using
-        Sql("DELETE FROM planea_produccion WHERE orden=9530")
-        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=9530")
-        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9530")
-        Sql("DELETE FROM seguimiento WHERE cfolio=9530")
+        Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM planea_produccion WHERE orden IN (9628, 9629) AND movdestino=9628")(0)(0)))
+        BorraPedidos()
     End Sub
+
+    Private Shared Sub BorraPedidos()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9628, 9629)")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9628, 9629)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9628, 9629)")
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (9628, 9629)")
+    End Sub
+
     ' Trabajo: servicios de la orden (FrmGen29_servicios): F3 de la orden 9600, servicio por unidad
     ' (gasto extra de producción, 2 por pieza de 5), Aceptar, Guardar; luego Eliminar y Guardar.
     <Fact>

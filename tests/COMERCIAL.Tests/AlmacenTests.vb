@@ -384,4 +384,75 @@ Public Class AlmacenTests
             Sql("DELETE FROM planea_produccion WHERE orden=9472")
         End Try
     End Sub
+
+    ' Trabajo: Utilerías › Monitor de máximos y mínimos (FrmRpAlm02). MM9560 tiene 3 en el almacén 1 y
+    ' mínimo 10: la revisión del timer lo encuentra, intenta el correo (el usuario no tiene correo) y
+    ' habilita "Ver", que abre FrmRpAlm01 con los productos dentro del rango (MM9561: 20 entre 1 y 100).
+    <Fact>
+    Public Sub MonitorDeMaximosYMinimosEncuentraElProductoBajoElMinimo()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO IN (9560, 9561)")
+                        Sql("DELETE FROM admMaximosMinimos WHERE CIDPRODUCTO IN (9560, 9561)")
+                        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9560, 9561)")
+                    End Sub
+        borra()
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9560, 'MM9560', 'BAJO EL MINIMO'), (9561, 'MM9561', 'DENTRO DEL RANGO')")
+        Sql("INSERT INTO admMaximosMinimos (CIDPRODUCTO, CIDALMACEN, CEXISTENCIAMINBASE, CEXISTENCIAMAXBASE) VALUES (9560, 1, 10, 50), (9561, 1, 1, 100)")
+        ' ExistenciasAdmin lee las entradas del mes en curso del ejercicio del año (el 1 de la empresa demo).
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 9560, 1, 3), (1, 9561, 1, 20)")
+        Dim avisos As New List(Of String), lista As New List(Of String)
+        Dim hecho As Boolean = False, falla As Exception = Nothing
+        Try
+            Dim opcion As ToolStripMenuItem = COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
+                SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = "M85005")
+            Dim trabajo As New Timer With {.Interval = 300}
+            AddHandler trabajo.Tick, Sub()
+                                         Dim frm As COMERCIAL.FrmRpAlm02 = Application.OpenForms.OfType(Of COMERCIAL.FrmRpAlm02)().FirstOrDefault()
+                                         If frm Is Nothing Then Exit Sub
+                                         trabajo.Stop()
+                                         Dim minutos As Decimal = frm.NudTiempo.Value
+                                         Try
+                                             ' Revisión cada minuto; el timer ya contó ese minuto (segundo 0 del reloj).
+                                             frm.NudTiempo.Value = 1
+                                             GetType(COMERCIAL.FrmRpAlm02).GetField("TIME_ESPERA", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, 1)
+                                             Espera(Function() Now.Second <> 0)
+                                             Llama(frm, "Timer1_Tick", frm, EventArgs.Empty)
+                                             Espera(Function() frm.lblver.Enabled)
+                                             Assert.True(frm.lblver.Enabled, String.Join(" | ", avisos))
+                                             Assert.Equal("9561,", CStr(Campo(frm, "cadenas")))
+                                             Dim cierraLista As New Timer With {.Interval = 200}
+                                             AddHandler cierraLista.Tick, Sub()
+                                                                              Dim rp As COMERCIAL.FrmRpAlm01 = Application.OpenForms.OfType(Of COMERCIAL.FrmRpAlm01)().FirstOrDefault()
+                                                                              If rp Is Nothing Then Exit Sub
+                                                                              cierraLista.Stop()
+                                                                              For Each r As DataGridViewRow In rp.dgvProductos.Rows
+                                                                                  lista.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value).Trim)))
+                                                                              Next
+                                                                              rp.Close()
+                                                                          End Sub
+                                             cierraLista.Start()
+                                             Llama(frm, "lblver_Click", frm, EventArgs.Empty)
+                                             cierraLista.Dispose()
+                                         Catch ex As Exception
+                                             falla = ex
+                                         End Try
+                                         frm.NudTiempo.Value = minutos
+                                         frm.Close()
+                                         hecho = True
+                                     End Sub
+            Using t As Timer = CierraAvisos(avisos)
+                trabajo.Start()
+                opcion.PerformClick()
+                Espera(Function() hecho)
+            End Using
+            trabajo.Dispose()
+            Assert.True(hecho, "la opción M85005 no abrió FrmRpAlm02: " & String.Join(" | ", avisos))
+            If falla IsNot Nothing Then Throw falla
+            Assert.Equal({"MM9561|DENTRO DEL RANGO|ALMACEN GENERAL|1|100"}, lista.ToArray)
+            Assert.Empty(avisos)
+        Finally
+            borra()
+        End Try
+    End Sub
 End Class

@@ -110,7 +110,17 @@ Partial Public Class FrmVts01
     End Sub
 
     Private Sub LlenarTablas()
-
+        If sTipoSistema <> "AdminPAQ" Then
+            ' Enmienda: en el servidor SQL Mgw10008/MGW10010/mgw10005 son admDocumentos/admMovimientos/admProductos;
+            ' los alias son los nombres FoxPro que lee el resto (como en FrmTes01).
+            campo = "M8.cfolio,M8.Cfecha,M8.CIDCLIENTEPROVEEDOR as cidclien01,M8.CRAZONSOCIAL as crazonso01,M8.crfc,M8.CFECHAVENCIMIENTO as cfechave01,M8.cneto," & _
+                    "M8.CIMPUESTO1,M8.CTOTAL,M8.CTEXTOEXTRA1 as CTEXTOEX01,M8.ccancelado,M8.CUNIDADESPENDIENTES as cunidade01,M10.CIDPRODUCTO as CIDPRODU01,M10.CUNIDADES," & _
+                    "M10.CPRECIO,M10.CNETO,M10.CIMPUESTO1,M10.CRETENCION1 as CRETENCI01,M10.CTOTAL,M10.CIMPORTEEXTRA1 as CIMPORTE01,M10.CFECHAEXTRA as CFECHAEX01," & _
+                    "M10.COBSERVAMOV as COBSERVA01,M10.CIDDOCUMENTO as CIDDOCUM01,M10.CIDALMACEN as Cidalmacen,M10.CIDMOVIMIENTO as Cidmovim01"
+            tablas = "(admDocumentos AS M8 INNER JOIN admMovimientos AS M10 ON M10.CIDDOCUMENTO=M8.CIDDOCUMENTO)"
+            dtDocumento = ClsFuncionesTK.ConsultaParametros("SELECT " & campo & " FROM " & tablas & " WHERE M8.CIDDOCUMENTODE = @p0 AND M10.CAFECTAEXISTENCIA = 3 ORDER BY M8.cfolio", tipoDocto)
+            dtProducto = IClsDevuelveDts.DevuelveDTS("CIDPRODUCTO as CidProdu01,CCODIGOPRODUCTO as Ccodigop01,CNOMBREPRODUCTO as Cnombrep01", "admProductos", "", TIpoConsulta.SinLigar).Tables(0)
+        Else
         campo = "M8.cfolio," & _
         "M8.Cfecha," & _
         "M8.cidclien01," & _
@@ -144,6 +154,7 @@ Partial Public Class FrmVts01
         dtDocumento = IClsDevuelveDts.DevuelveDTS(campo, tablas, " WHERE M8.ciddocum02 = " & tipoDocto & " AND M10.cafectae01=3 order by cfolio", TIpoConsulta.SinConsulta).Tables(0)
         ' The whole product table is loaded with no filter, so it can be looked up by CidProdu01.
         dtProducto = IClsDevuelveDts.DevuelveDTS("CidProdu01,Ccodigop01,Cnombrep01", "mgw10005", "", TIpoConsulta.SinLigar).Tables(0)
+        End If
     End Sub
 
     Private Sub TxtNoPedido_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtNoPedido.GotFocus

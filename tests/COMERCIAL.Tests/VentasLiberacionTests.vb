@@ -154,4 +154,26 @@ Public Class VentasLiberacionTests
         If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
         BorraPedido(9320)
     End Sub
+
+    <Fact>
+    Public Sub LiberacionDeVentasCargaLosPedidosDelServidorSql()
+        AbreEmpresaDemo()
+        SiembraPedido(9380, 0, 20)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3 WHERE CIDMOVIMIENTO=@p0", 9380)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim frm As New FrmVts01
+        frm.Show()
+        Comun.Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+        t.Stop()
+        Assert.Empty(avisos)
+        ' el pedido (documento modelo 2, el tipo que deja Frmpedidovta) con sus nombres FoxPro, como los lee llenar
+        Dim fila As DataRow = CType(Campo(frm, "dtDocumento"), DataTable).Select("cfolio=9380").Single()
+        Assert.Equal(1, CInt(fila("CIDPRODU01")))
+        Assert.Equal("CLIENTE DEMO SA DE CV", CStr(fila("crazonso01")))
+        Assert.Equal(9380, CInt(fila("Cidmovim01")))
+        Assert.Equal("PT001", CType(Campo(frm, "dtProducto"), DataTable).Select("CidProdu01=1").Single()("Ccodigop01").ToString.Trim)
+        frm.Close()
+        BorraPedido(9380)
+    End Sub
 End Class

@@ -243,7 +243,13 @@ Public Class CLSDocumento
     Public Function getSerie(ByVal CodConcepto As String) As String
         getSerie = ""
 
+        If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            ' Enmienda: en el servidor SQL MGW10006 es admConceptos; el código va como parámetro.
+            Dim dtSerie As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT CSERIEPOROMISION FROM admConceptos WHERE CCODIGOCONCEPTO=@p0", CodConcepto.Trim)
+            getSerie = If(dtSerie.Rows.Count > 0 AndAlso Not IsDBNull(dtSerie.Rows(0)(0)), dtSerie.Rows(0)(0).ToString.Trim, "")
+        Else
         getSerie = IClsDevuelveDts.DevuelveValor("CSERIEPO01", "MGW10006", " WHERE CCODIGOC01='" & CodConcepto.Trim & "'", "S")
+        End If
 
         If getSerie.Trim = "NULL" Then getSerie = ""
     End Function

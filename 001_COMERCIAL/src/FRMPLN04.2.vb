@@ -14,7 +14,7 @@ Partial Public Class FRMPLN04
 
         txtFolio.Text = iCLSDocumento.getSiguienteFolio("2")
         Me.Txtserie.Text = iCLSDocumento.getSerie("2")
-        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Cargando Información", MsgBoxStyle.Information)
+        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Cargando Información", CLSLlenaControl.msgIcono.INFORMACION)
         Me.ICLSLlenaControl.BloqueaControl(Me, True)
 
         ' Idents 28 and 29 give the start and end of the line-code range used by tsbNuevo; CInt
@@ -22,10 +22,18 @@ Partial Public Class FRMPLN04
         inivalue = CInt(Me.ICLSdevuelveDTS.DevuelveValor("valor ", "tblconfiguraciontk", "WHERE ctipodoc=101 AND ident=28", "S").Trim)
         finvalue = CInt(Me.ICLSdevuelveDTS.DevuelveValor("valor ", "tblconfiguraciontk", "WHERE ctipodoc=101 AND ident=29", "S").Trim)
         ' CodStock is the client code whose id is stored at configuration ident 25.
+        If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            ' Enmienda: en el servidor SQL MGW10002 es admClientes.
+            CodStock = Me.ICLSdevuelveDTS.DevuelveValor("M2.CCODIGOCLIENTE",
+                                                        "tblconfiguraciontk CONFIG INNER JOIN admClientes M2 " &
+                                                        "ON (M2.CIDCLIENTEPROVEEDOR=CONFIG.valor AND ident=25)",
+                                                        "", "S").Trim
+        Else
         CodStock = Me.ICLSdevuelveDTS.DevuelveValor("CCODIGOC01",
                                                     "tblconfiguraciontk CONFIG INNER JOIN MGW10002 M2 " &
                                                     "ON (M2.cidclien01=CONFIG.valor AND ident=25)",
                                                     "", "S").Trim
+        End If
         ' Default delivery date is today plus the number of days stored at ident 14; CDbl allows
         ' fractional days.
         Me.dtpFechaEnt.Value = Date.Now.AddDays(CDbl(Me.ICLSdevuelveDTS.DevuelveValor("valor ", "tblconfiguraciontk", "WHERE ctipodoc=101 AND ident=14", "S").Trim))
@@ -98,23 +106,23 @@ Partial Public Class FRMPLN04
                 Me.txtFolio.Text = iCLSDocumento.lFolio
 
                 If ExError = "" Then
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "El nuevo pedido se creó correctamente", MsgBoxStyle.Information)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "El nuevo pedido se creó correctamente", CLSLlenaControl.msgIcono.INFORMACION)
                 Else
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, MsgBoxStyle.Exclamation)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
                 End If
 
             Case e_Upd
                 If ExError = "" Then
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "El pedido " & iCLSDocumento.lFolio & " se actualizó correctamente", MsgBoxStyle.Information)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "El pedido " & iCLSDocumento.lFolio & " se actualizó correctamente", CLSLlenaControl.msgIcono.INFORMACION)
                 Else
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, MsgBoxStyle.Exclamation)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
                 End If
             Case e_Del
                 If ExError = "" Then
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "El pedido se eliminó correctamente", MsgBoxStyle.Information)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "El pedido se eliminó correctamente", CLSLlenaControl.msgIcono.INFORMACION)
                     txtFolio.Text = ""
                 Else
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, MsgBoxStyle.Exclamation)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
                 End If
 
             Case e_Renovacion
@@ -122,9 +130,9 @@ Partial Public Class FRMPLN04
                 ' grids here on the UI thread.
                 cargaPedidoAgrupado()
                 If ExError = "" Then
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Se cargó el Pedido con el Folio: " & iCLSDocumento.lFolio, MsgBoxStyle.Information)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Se cargó el Pedido con el Folio: " & iCLSDocumento.lFolio, CLSLlenaControl.msgIcono.INFORMACION)
                 Else
-                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, MsgBoxStyle.Exclamation)
+                    Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ExError, CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
                 End If
         End Select
 
@@ -141,7 +149,7 @@ Partial Public Class FRMPLN04
         ' skipping that state keeps a mixed selection from being overwritten.
         If (cbSelectTodos.CheckState = CheckState.Indeterminate) = False Then
             For Each row As DataGridViewRow In dgvPedidos.Rows
-                row.Cells("checado").Value = cbSelectTodos.CheckState
+                row.Cells("Agrega").Value = cbSelectTodos.CheckState
             Next
         End If
         getFolios()
@@ -160,18 +168,19 @@ Partial Public Class FRMPLN04
         SetCheckState()
     End Sub
 
+    ' Enmienda: la columna de la marca se llama "Agrega" (no hay columna "checado").
     Private Sub SetCheckState()
         getFolios()
         If dgvPedidos.CurrentCell.RowIndex > 0 Then
-            Dim beforevalue As Boolean = dgvPedidos.Rows(0).Cells("checado").Value
+            Dim beforevalue As Boolean = dgvPedidos.Rows(0).Cells("Agrega").Value
             ' Every row is compared with the first; one difference makes the header Indeterminate,
             ' otherwise it takes the shared value.
             For Each row As DataGridViewRow In dgvPedidos.Rows
-                If beforevalue <> row.Cells("checado").Value Then
+                If beforevalue <> row.Cells("Agrega").Value Then
                     cbSelectTodos.CheckState = CheckState.Indeterminate
                     Exit Sub
                 Else
-                    beforevalue = row.Cells("checado").Value
+                    beforevalue = row.Cells("Agrega").Value
                 End If
             Next
 
@@ -195,7 +204,7 @@ Partial Public Class FRMPLN04
                 agruparEnGridPrueba1()
             End If
         Else
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "No ha seleccionado pedidos para procesar", MsgBoxStyle.Information)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "No ha seleccionado pedidos para procesar", CLSLlenaControl.msgIcono.INFORMACION)
         End If
     End Sub
 
@@ -218,14 +227,14 @@ Partial Public Class FRMPLN04
             ' 6 is the Yes result; the second button (No) is the default, so pressing Enter does
             ' not delete.
             If MsgBox("¿Borrar el pedido " & Me.iCLSDocumento.lFolio & "?", CInt(vbYesNo + vbDefaultButton2)) = 6 Then
-                Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", MsgBoxStyle.Information)
+                Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", CLSLlenaControl.msgIcono.INFORMACION)
                 Me.ICLSLlenaControl.BloqueaControl(Me, True)
                 Operacion = e_Del
                 ExError = ""
                 BW.RunWorkerAsync()
             End If
         Else
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de abrir un Pedido", MsgBoxStyle.Exclamation)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de abrir un Pedido", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
         End If
     End Sub
 
@@ -235,7 +244,7 @@ Partial Public Class FRMPLN04
         If dgvDetallesNP.Rows.Count > 0 Then
             ' No grouped line may carry a date later than the order's delivery date.
             If ValidaFechasGrid() = True Then
-                Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", MsgBoxStyle.Information)
+                Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", CLSLlenaControl.msgIcono.INFORMACION)
                 Me.ICLSLlenaControl.BloqueaControl(Me, True)
                 If isNewPedido = True Then
                     Operacion = e_Add
@@ -245,10 +254,10 @@ Partial Public Class FRMPLN04
                 ExError = ""
                 BW.RunWorkerAsync()
             Else
-                Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Ningún Movimiento puede tener una fecha mayor a la de la fecha de entrega del pedido.", MsgBoxStyle.Exclamation)
+                Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Ningún Movimiento puede tener una fecha mayor a la de la fecha de entrega del pedido.", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
             End If
         Else
-            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de definir una agrupación.", MsgBoxStyle.Exclamation)
+            Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de definir una agrupación.", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
         End If
     End Sub
 
@@ -273,7 +282,7 @@ Partial Public Class FRMPLN04
 
         ' Grouped lines from a previously opened order are discarded when starting a new one.
         dgvDetallesNP.Rows.Clear()
-        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Escriba la Linea y seleccione los pedidos a agregar a esta agrupación.", MsgBoxStyle.Information)
+        Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Escriba la Linea y seleccione los pedidos a agregar a esta agrupación.", CLSLlenaControl.msgIcono.INFORMACION)
     End Sub
 #End Region
 

@@ -2,6 +2,26 @@ Partial Public Class FRMPLN04
     Inherits System.Windows.Forms.Form
 
     Public Sub getDatos()
+        If OdbConnection.sTipoSistema <> "AdminPAQ" Then
+            ' Enmienda: camino SQL (admMovimientos, admProductos, admDocumentos, como FRMPLN05); los alias son
+            ' los nombres FoxPro que lee el resto. tbl00005tk no tiene id en el servidor SQL: sin partida ligada, ocidmovim es NULL.
+            dttDatos = ICLSdevuelveDTS.DevuelveDTS("distinct(M10.CIDMOVIMIENTO) IDM, M10.CIDDOCUMENTO IDDOC, M10.CIDDOCUMENTODE IDDOC2," _
+                & "M8.CFOLIO folio, M8.CFECHA fecha, M8.CRAZONSOCIAL Cliente, M5.CCODIGOPRODUCTO CODIGOP, M5.CNOMBREPRODUCTO NOMBRE, M10.CUNIDADES U",
+                             " (admMovimientos M10 INNER JOIN admProductos M5 ON (M10.CIDPRODUCTO=M5.CIDPRODUCTO)) " _
+                             & "INNER JOIN (seguimiento SE INNER JOIN admDocumentos M8 ON (M8.CFOLIO=SE.cfolio AND SE.estado=20 AND M8.CIDDOCUMENTODE=2)) " _
+                             & "ON (M10.CIDDOCUMENTO=M8.CIDDOCUMENTO) LEFT JOIN tbl00005tk T5 ON(M10.CIDMOVIMIENTO=T5.ocidmovim)",
+                             "WHERE T5.ocidmovim IS NULL AND NOT M10.CIDMOVIMIENTO IN (SELECT distinct(dcidmovim) from TBL00005tk)", 0).Tables(0)
+
+            dttPedidosAgrupados = ICLSdevuelveDTS.DevuelveDTS("M10.CIDMOVIMIENTO IDM, M10.CIDDOCUMENTO IDDOC, M8.CFOLIO folio, M82.CRAZONSOCIAL Descripcion, M8.CRAZONSOCIAL Cliente, " _
+                & "M5.CCODIGOPRODUCTO CODIGOP, M5.CNOMBREPRODUCTO NOMBRE, M10.CUNIDADES U, M82.CFOLIO CODIGO, T5.dciddocum Identificador, M102.CFECHAEXTRA FECHA, M82.CFECHA cfecha ",
+                             "(admMovimientos M10 INNER JOIN admProductos M5 ON (M10.CIDPRODUCTO=M5.CIDPRODUCTO)) " _
+                             & "INNER JOIN (seguimiento SE INNER JOIN admDocumentos M8 ON (M8.CFOLIO=SE.cfolio AND SE.estado=20 AND M8.CIDDOCUMENTODE=2)) " _
+                             & "ON (M10.CIDDOCUMENTO=M8.CIDDOCUMENTO) LEFT JOIN tbl00005tk T5 ON(M10.CIDMOVIMIENTO=T5.ocidmovim) " _
+                             & "INNER JOIN admDocumentos M82 ON (M82.CIDDOCUMENTO=T5.dciddocum) " _
+                             & "INNER JOIN admMovimientos M102 ON (M102.CIDMOVIMIENTO=T5.dcidmovim) " _
+                             & "INNER JOIN SEGUIMIENTO SE2 ON (M82.CFOLIO=SE2.cfolio AND SE2.estado=20)",
+                             " ORDER BY codigo, codigop", 0).Tables(0)
+        Else
         dttDatos = ICLSdevuelveDTS.DevuelveDTS("distinct(M10.cidmovim01) IDM, M10.Ciddocum01 IDDOC, M10.ciddocum02 IDDOC2," _
             & "M8.cfolio folio, M8.cfecha fecha, M8.crazonso01 Cliente, M5.CCODIGOP01 CODIGOP,M5.CNOMBREP01 NOMBRE, M10.cunidades U",
                          " (MGW10010 M10 INNER JOIN MGW10005 M5 ON (M10.cidprodu01=M5.cidprodu01)) " _
@@ -18,6 +38,7 @@ Partial Public Class FRMPLN04
                          & "INNER JOIN MGW10010 M102 ON (M102.cidmovim01=T5.dcidmovim) " _
                          & "INNER JOIN SEGUIMIENTO SE2 ON (M82.cfolio=SE2.cfolio AND SE2.estado=20)",
                          " ORDER BY codigo, codigop", 0).Tables(0)
+        End If
     End Sub
     Public Sub getPedidos()
         Dim header() As String = New String(2) {"FOLIO", "FECHA", "CLIENTE"}

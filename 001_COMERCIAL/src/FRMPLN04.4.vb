@@ -80,7 +80,8 @@ Partial Public Class FRMPLN04
             PedidoAgrupado = New agrupaPedido
             If UltimoCodigo = row("Codigop").Trim Then
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value.ToString() + " / " + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")"
-                dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(13).ToolTipText = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(13).ToolTipText() + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")" + vbNewLine
+                ' Enmienda: la rejilla tiene 7 columnas; la nota de clientes está en la celda 4 (Unidades), como en el primer renglón del producto.
+                dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).ToolTipText = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).ToolTipText() + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")" + vbNewLine
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value = CInt(dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value.ToString()) + CInt(row("U").ToString.Trim).ToString()
 
                 PedidoAgrupado.idDocumentoOrigen = row("IDDOC").ToString.Trim

@@ -316,6 +316,58 @@ Public Class PlaneacionTests
         Sql("DELETE FROM seguimiento WHERE cfolio IN (9628, 9629)")
     End Sub
 
+    ' Trabajo: pedidos agrupados (FRMPLN04), camino SQL: Nuevo, marcar los pedidos 9630 (3 piezas de
+    ' PT001) y 9631 (4), Agrupar: una partida de 7 con los dos clientes.
+    <Fact>
+    Public Sub PedidosAgrupadosJuntaLosPedidosDelMismoProducto()
+        AbreEmpresaDemo()
+        BorraPedidosAgrupados()
+        Dim configuracion As New List(Of Integer)
+        For Each ident As Integer In {14, 25, 28, 29}
+            If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=@p0 AND ctipodoc=101", ident).Rows.Count = 0 Then
+                Sql("INSERT INTO tblconfiguraciontk (ident, valor, validar, ctipodoc) VALUES (@p0, @p1, 0, 101)", ident, If(ident = 25, 1, If(ident = 14, 3, 0)))
+                configuracion.Add(ident)
+            End If
+        Next
+        For Each folio As Integer In {9630, 9631}
+            Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, folio - 9627)
+            Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 20, 'P', '')", folio)
+        Next
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN04
+            frm.Show()
+            Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker)
+            Espera(Function() Not bw.IsBusy AndAlso CType(Campo(frm, "dttDatos"), DataTable).Rows.Count > 0)
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
+            For Each folio As String In {"9630", "9631"}
+                Dim fila As DataGridViewRow = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio)
+                pedidos.CurrentCell = fila.Cells(3)
+                fila.Cells(3).Value = True
+                Llama(frm, "dgvPedidos_CellClick", pedidos, New DataGridViewCellEventArgs(3, fila.Index))
+            Next
+            Llama(frm, "tsbAgrupar_Click", frm, EventArgs.Empty)
+            Assert.Empty(avisos)
+            Dim agrupado As DataGridView = CType(Campo(frm, "dgvDetallesNP"), DataGridView)
+            Assert.Equal(1, agrupado.Rows.Count)
+            Assert.Equal("PT001", agrupado.Rows(0).Cells(2).Value)
+            Assert.Equal("7", agrupado.Rows(0).Cells(4).Value.ToString)
+            Assert.Equal("CLIENTE 9630(3) / CLIENTE 9631(4)", agrupado.Rows(0).Cells(5).Value)
+            ' Pendiente: Guardar (tsbAceptar) no llega al SDK: FRMPLN04.3 pasa "CAJA" como moneda (Integer) a CLSDocumento.
+        End Using
+        For Each ident As Integer In configuracion
+            Sql("DELETE FROM tblconfiguraciontk WHERE ident=@p0 AND ctipodoc=101", ident)
+        Next
+        BorraPedidosAgrupados()
+    End Sub
+
+    Private Shared Sub BorraPedidosAgrupados()
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9630, 9631)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9630, 9631)")
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (9630, 9631)")
+    End Sub
+
     ' Trabajo: servicios de la orden (FrmGen29_servicios): F3 de la orden 9600, servicio por unidad
     ' (gasto extra de producción, 2 por pieza de 5), Aceptar, Guardar; luego Eliminar y Guardar.
     <Fact>

@@ -25,8 +25,7 @@ Public Class FrmRpAlm02
             ' A value of 0 turns off the checks entirely.
             If NudTiempo.Value > 0 Then
 
-                ' The count advances only on ticks that land on second 0 of the clock, so it
-                ' counts minutes only when a tick falls there.
+                ' The timer ticks every second; the count advances on second 0, once a minute.
                 If Date.Now.Second = 0 Then
                     TIME_ESPERA += 1
                 End If

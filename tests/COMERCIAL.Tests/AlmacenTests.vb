@@ -299,47 +299,23 @@ Public Class AlmacenTests
         Dim producto As String
         Try
             ' Como el usuario: la opción M40010 del menú principal abre la forma.
-            Dim opcion As ToolStripMenuItem = COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
-                SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = "M40010")
-            Dim hecho As Boolean = False, falla As Exception = Nothing
-            Dim trabajo As New Timer With {.Interval = 300}
-            AddHandler trabajo.Tick, Sub()
-                                         Dim frm As COMERCIAL.FrmAlm07 = Application.OpenForms.OfType(Of COMERCIAL.FrmAlm07)().FirstOrDefault()
-                                         If frm Is Nothing Then Exit Sub
-                                         trabajo.Stop()
-                                         Try
-                                             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
-                                             Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
-                                             Dim fuente As DataGridView = frm.dgvFuente
-                                             fuente.CurrentCell = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9471->OP").Cells(0)
-                                             Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
-                                             Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
-                                             Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
-                                             producto = CStr(frm.dgvMateriaPrima.Item("codigoMP", 0).Value)
-                                             frm.dgvMateriaPrima.Item("cantidadMP", 0).Value = "4"
-                                             Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-                                             Assert.True(frm.dgvDistribucion.RowCount = 1, String.Join(" | ", avisos))
-                                             Assert.Equal(4D, CDec(frm.dgvDistribucion.Item("cantidadProMP", 0).Value))
-                                             frm.txtCodConcep.Text = "1"
-                                             Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                                             Assert.Equal(0, frm.dgvDistribucion.RowCount)
-                                         Catch ex As Exception
-                                             falla = ex
-                                         End Try
-                                         frm.Close()
-                                         hecho = True
-                                     End Sub
-            Using t As Timer = CierraAvisos(avisos)
-                trabajo.Start()
-                opcion.PerformClick()
-                Dim limite As Date = Now.AddSeconds(30)
-                While Not hecho AndAlso Now < limite
-                    Application.DoEvents()
-                End While
-            End Using
-            trabajo.Dispose()
-            Assert.True(hecho, "la opción M40010 no abrió FrmAlm07: " & String.Join(" | ", avisos))
-            If falla IsNot Nothing Then Throw falla
+            EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
+                Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
+                Dim fuente As DataGridView = frm.dgvFuente
+                fuente.CurrentCell = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9471->OP").Cells(0)
+                Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
+                Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
+                producto = CStr(frm.dgvMateriaPrima.Item("codigoMP", 0).Value)
+                frm.dgvMateriaPrima.Item("cantidadMP", 0).Value = "4"
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                Assert.True(frm.dgvDistribucion.RowCount = 1, String.Join(" | ", avisos))
+                Assert.Equal(4D, CDec(frm.dgvDistribucion.Item("cantidadProMP", 0).Value))
+                frm.txtCodConcep.Text = "1"
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                Assert.Equal(0, frm.dgvDistribucion.RowCount)
+            End Sub)
             Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                            "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
             Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
@@ -402,53 +378,35 @@ Public Class AlmacenTests
         ' ExistenciasAdmin lee las entradas del mes en curso del ejercicio del año (el 1 de la empresa demo).
         Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 9560, 1, 3), (1, 9561, 1, 20)")
         Dim avisos As New List(Of String), lista As New List(Of String)
-        Dim hecho As Boolean = False, falla As Exception = Nothing
         Try
-            Dim opcion As ToolStripMenuItem = COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
-                SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = "M85005")
-            Dim trabajo As New Timer With {.Interval = 300}
-            AddHandler trabajo.Tick, Sub()
-                                         Dim frm As COMERCIAL.FrmRpAlm02 = Application.OpenForms.OfType(Of COMERCIAL.FrmRpAlm02)().FirstOrDefault()
-                                         If frm Is Nothing Then Exit Sub
-                                         trabajo.Stop()
-                                         Dim minutos As Decimal = frm.NudTiempo.Value
-                                         Try
-                                             ' Revisión cada minuto; el timer ya contó ese minuto (segundo 0 del reloj).
-                                             frm.NudTiempo.Value = 1
-                                             GetType(COMERCIAL.FrmRpAlm02).GetField("TIME_ESPERA", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, 1)
-                                             Espera(Function() Now.Second <> 0)
-                                             Llama(frm, "Timer1_Tick", frm, EventArgs.Empty)
-                                             Espera(Function() frm.lblver.Enabled)
-                                             Assert.True(frm.lblver.Enabled, String.Join(" | ", avisos))
-                                             Assert.Equal("9561,", CStr(Campo(frm, "cadenas")))
-                                             Dim cierraLista As New Timer With {.Interval = 200}
-                                             AddHandler cierraLista.Tick, Sub()
-                                                                              Dim rp As COMERCIAL.FrmRpAlm01 = Application.OpenForms.OfType(Of COMERCIAL.FrmRpAlm01)().FirstOrDefault()
-                                                                              If rp Is Nothing Then Exit Sub
-                                                                              cierraLista.Stop()
-                                                                              For Each r As DataGridViewRow In rp.dgvProductos.Rows
-                                                                                  lista.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value).Trim)))
-                                                                              Next
-                                                                              rp.Close()
-                                                                          End Sub
-                                             cierraLista.Start()
-                                             Llama(frm, "lblver_Click", frm, EventArgs.Empty)
-                                             cierraLista.Dispose()
-                                         Catch ex As Exception
-                                             falla = ex
-                                         End Try
-                                         frm.NudTiempo.Value = minutos
-                                         frm.Close()
-                                         hecho = True
-                                     End Sub
-            Using t As Timer = CierraAvisos(avisos)
-                trabajo.Start()
-                opcion.PerformClick()
-                Espera(Function() hecho)
-            End Using
-            trabajo.Dispose()
-            Assert.True(hecho, "la opción M85005 no abrió FrmRpAlm02: " & String.Join(" | ", avisos))
-            If falla IsNot Nothing Then Throw falla
+            EnLaOpcion(Of COMERCIAL.FrmRpAlm02)("M85005", avisos, Sub(frm)
+                Dim minutos As Decimal = frm.NudTiempo.Value
+                Try
+                    ' Revisión cada minuto; el timer ya contó ese minuto (segundo 0 del reloj).
+                    frm.NudTiempo.Value = 1
+                    GetType(COMERCIAL.FrmRpAlm02).GetField("TIME_ESPERA", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, 1)
+                    Espera(Function() Now.Second <> 0)
+                    Llama(frm, "Timer1_Tick", frm, EventArgs.Empty)
+                    Espera(Function() frm.lblver.Enabled)
+                    Assert.True(frm.lblver.Enabled, String.Join(" | ", avisos))
+                    Assert.Equal("9561,", CStr(Campo(frm, "cadenas")))
+                    Dim cierraLista As New Timer With {.Interval = 200}
+                    AddHandler cierraLista.Tick, Sub()
+                                                     Dim rp As COMERCIAL.FrmRpAlm01 = Application.OpenForms.OfType(Of COMERCIAL.FrmRpAlm01)().FirstOrDefault()
+                                                     If rp Is Nothing Then Exit Sub
+                                                     cierraLista.Stop()
+                                                     For Each r As DataGridViewRow In rp.dgvProductos.Rows
+                                                         lista.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value).Trim)))
+                                                     Next
+                                                     rp.Close()
+                                                 End Sub
+                    cierraLista.Start()
+                    Llama(frm, "lblver_Click", frm, EventArgs.Empty)
+                    cierraLista.Dispose()
+                Finally
+                    frm.NudTiempo.Value = minutos
+                End Try
+            End Sub)
             Assert.Equal({"MM9561|DENTRO DEL RANGO|ALMACEN GENERAL|1|100"}, lista.ToArray)
             Assert.Empty(avisos)
         Finally

@@ -98,6 +98,35 @@ Module Comun
         Return f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
     End Function
 
+    ' Como el usuario: la opción "nombre" del menú principal abre su forma (modal); con ella abierta corre
+    ' el trabajo y la cierra. Los avisos se cierran y guardan; un fallo del trabajo se vuelve a lanzar.
+    Sub EnLaOpcion(Of T As Form)(nombre As String, avisos As List(Of String), trabajo As Action(Of T))
+        Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
+            SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = nombre)
+        Dim hecho As Boolean = False, falla As Exception = Nothing
+        Using abre As New Timer With {.Interval = 300}
+            AddHandler abre.Tick, Sub()
+                                        Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                        If frm Is Nothing Then Exit Sub
+                                        abre.Stop()
+                                        Try
+                                            trabajo(frm)
+                                        Catch ex As Exception
+                                            falla = ex
+                                        End Try
+                                        If Not frm.IsDisposed Then frm.Close()
+                                        hecho = True
+                                    End Sub
+            Using c As Timer = CierraAvisos(avisos)
+                abre.Start()
+                opcion.PerformClick()
+                Espera(Function() hecho)
+            End Using
+        End Using
+        If falla IsNot Nothing Then Throw falla
+        Xunit.Assert.True(hecho, "la opción " & nombre & " no abrió " & GetType(T).Name & ": " & String.Join(" | ", avisos))
+    End Sub
+
     ' En la búsqueda F3 (FrmGen002_Busquedas) elige el renglón del código, como el usuario; si en
     ' 5 s no aparece, anota lo que hay y cierra la búsqueda.
     Function EligeEnBusqueda(codigo As String, avisos As List(Of String)) As Timer

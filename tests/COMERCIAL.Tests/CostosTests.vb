@@ -111,32 +111,18 @@ Public Class CostosTests
         Sql("DELETE FROM procesos WHERE id_pross IN (@p0, @p1)", 9700, 9701)
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (@p0, 'C9700', 'PROCESO COSTOS 9700'), (@p1, 'C97', 'PROCESO COSTOS 9701')", 9700, 9701)
         Dim avisos As New List(Of String)
-        Dim titulo As String = Nothing
-        Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
-            SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = "M60008")
-        Dim trabajo As New Timer With {.Interval = 300}
-        AddHandler trabajo.Tick, Sub()
-                                     Dim frm As FrmCos15 = Application.OpenForms.OfType(Of FrmCos15)().FirstOrDefault()
-                                     If frm Is Nothing Then Exit Sub
-                                     trabajo.Stop()
-                                     titulo = frm.Text
-                                     ' El combo asigna al cambiar de proceso: si 9701 ya es el elegido
-                                     ' (el primero de la lista), se pasa por 9700 y Nuevo lo quita.
-                                     frm.txtCodigoP.Text = "CC9701"
-                                     frm.txtNombreP.Text = "CENTRO PRUEBA 9701"
-                                     frm.cmbProcesos.SelectedValue = 9700
-                                     frm.tstFormula.PerformClick()
-                                     frm.txtCodigoP.Text = "CC9701"
-                                     frm.txtNombreP.Text = "CENTRO PRUEBA 9701"
-                                     frm.cmbProcesos.SelectedValue = 9701
-                                     frm.tstAnalizar.PerformClick()
-                                     frm.Close()
-                                 End Sub
-        Using t As Timer = CierraAvisos(avisos)
-            trabajo.Start()
-            opcion.PerformClick()
-        End Using
-        trabajo.Dispose()
+        EnLaOpcion(Of FrmCos15)("M60008", avisos, Sub(frm)
+            ' El combo asigna al cambiar de proceso: si 9701 ya es el elegido
+            ' (el primero de la lista), se pasa por 9700 y Nuevo lo quita.
+            frm.txtCodigoP.Text = "CC9701"
+            frm.txtNombreP.Text = "CENTRO PRUEBA 9701"
+            frm.cmbProcesos.SelectedValue = 9700
+            frm.tstFormula.PerformClick()
+            frm.txtCodigoP.Text = "CC9701"
+            frm.txtNombreP.Text = "CENTRO PRUEBA 9701"
+            frm.cmbProcesos.SelectedValue = 9701
+            frm.tstAnalizar.PerformClick()
+        End Sub)
         Assert.Equal({"La transacción se realizó de forma satisfactoria"}, avisos)
         Dim dt As DataTable = Sql("SELECT nomconcep, idproceso, tipo, tipogasto, estado FROM tblconcepgastosprinovio WHERE codconcep = @p0", "CC9701")
         Assert.Equal(1, dt.Rows.Count)

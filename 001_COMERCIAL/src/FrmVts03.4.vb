@@ -5,8 +5,8 @@ Partial Public Class FrmVts03
         rutactual = FrmPrincipal.PRutaEmpresa
         ' Keeps the text before the last backslash: "C:\Data\Co1" gives "C:\Data". The path needs
         ' at least one backslash, because a length of -1 makes Mid throw.
-        ' Enmienda: en el servidor SQL la ruta es el nombre de la base (sin "\"): se queda completa
-        rutatemp = Mid(rutactual, 1, If(rutactual.Contains("\"), rutactual.LastIndexOf("\"), rutactual.Length))
+        ' Enmienda: en el servidor SQL las claves de los usuarios (tbl00001tk) están en CompacWAdmin, como en FrmTes01
+        rutatemp = If(sTipoSistema <> "AdminPAQ", "CompacWAdmin", Mid(rutactual, 1, rutactual.LastIndexOf("\")))
         Call CreaConnection(rutactual, sTipoSistema)
 
         lblEstado.Text = String.Empty

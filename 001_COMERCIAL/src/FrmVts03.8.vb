@@ -30,8 +30,12 @@ Partial Public Class FrmVts03
 
                 If bCambiaPedido1 Or bCambiaPedido2 Then
 
-                    ICLSManttoTablas.operacion("UPDATE MGW10008 SET CTEXTOEX01 = '" & txtPPCliente.Text & "', COBSERVA01 = '" & txtPObserva.Text & "' " &
-                                               "WHERE CIDDOCUM01 = " & strCPRODUC15)
+                    If sTipoSistema <> "AdminPAQ" Then ' Enmienda: mgw10008 es admDocumentos en el servidor SQL, con parámetros
+                        ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CTEXTOEXTRA1 = @p0, COBSERVACIONES = @p1 WHERE CIDDOCUMENTO = @p2", txtPPCliente.Text, txtPObserva.Text, CDec(strCPRODUC15))
+                    Else
+                        ICLSManttoTablas.operacion("UPDATE MGW10008 SET CTEXTOEX01 = '" & txtPPCliente.Text & "', COBSERVA01 = '" & txtPObserva.Text & "' " &
+                                                   "WHERE CIDDOCUM01 = " & strCPRODUC15)
+                    End If
 
                     dgvPedidos(dgvPedidos.Columns("CTEXTOEX01").Index, intIndexPedido).Value = txtPPCliente.Text
                     dgvPedidos(dgvPedidos.Columns("COBSERVA01").Index, intIndexPedido).Value = txtPObserva.Text
@@ -60,8 +64,12 @@ Partial Public Class FrmVts03
 
                 bCambiaDetalleO = txtDObserva.Text <> Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("OBSERVAPARTIDA").Index, intIndexPartida).Value))
                 If bCambiaDetalleO Then
-                    ICLSManttoTablas.operacion("UPDATE MGW10010 SET COBSERVA01 = '" & txtDObserva.Text & "' " &
-                                               "WHERE CIDMOVIM01 = " & idMovimG)
+                    If sTipoSistema <> "AdminPAQ" Then ' Enmienda: mgw10010 es admMovimientos en el servidor SQL, con parámetros
+                        ClsFuncionesTK.ConsultaParametros("UPDATE admMovimientos SET COBSERVAMOV = @p0 WHERE CIDMOVIMIENTO = @p1", txtDObserva.Text, CDec(idMovimG))
+                    Else
+                        ICLSManttoTablas.operacion("UPDATE MGW10010 SET COBSERVA01 = '" & txtDObserva.Text & "' " &
+                                                   "WHERE CIDMOVIM01 = " & idMovimG)
+                    End If
 
                     dgvDetallesP(dgvDetallesP.Columns("OBSERVAPARTIDA").Index, intIndexPartida).Value = txtDObserva.Text
 
@@ -85,8 +93,12 @@ Partial Public Class FrmVts03
 
                             Select Case s
                                 Case 0
-                                    ICLSManttoTablas.operacion("UPDATE FECHA_CLIENTE SET CFECHAEX01 = {^" & datFechaClienteN.ToString("yyyy/MM/dd") & "}, NUMMOVFC = " & CInt(strNumeroClient) + 1 &
-                                                               " WHERE CIDMOVIM01 = " & idMovimG)
+                                    If sTipoSistema <> "AdminPAQ" Then ' Enmienda: con parámetros en el servidor SQL (las fechas {^…} son de FoxPro)
+                                        ClsFuncionesTK.ConsultaParametros("UPDATE FECHA_CLIENTE SET CFECHAEX01 = @p0, NUMMOVFC = @p1 WHERE CIDMOVIM01 = @p2", datFechaClienteN, CInt(strNumeroClient) + 1, CDec(idMovimG))
+                                    Else
+                                        ICLSManttoTablas.operacion("UPDATE FECHA_CLIENTE SET CFECHAEX01 = {^" & datFechaClienteN.ToString("yyyy/MM/dd") & "}, NUMMOVFC = " & CInt(strNumeroClient) + 1 &
+                                                                   " WHERE CIDMOVIM01 = " & idMovimG)
+                                    End If
 
                                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Se modificó correctamente la fecha del cliente", 1)
                                     bSalir = 1
@@ -144,9 +156,14 @@ Partial Public Class FrmVts03
                                         ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "La operación solicitada no se realizará, no tiene instalado MS Outlook", 2)
                                 End Select
 
-                                ICLSManttoTablas.operacion("UPDATE MGW10010 SET CFECHAEX01 = {^" & datFechaEntregaN.ToString("yyyy/MM/dd") & "}, COBSERVA01 = '" & Trim$(txtDObserva.Text) & "' WHERE CIDMOVIM01 = " & idMovimG)
+                                If sTipoSistema <> "AdminPAQ" Then ' Enmienda: mgw10010 es admMovimientos en el servidor SQL; fechas con parámetros
+                                    ClsFuncionesTK.ConsultaParametros("UPDATE admMovimientos SET CFECHAEXTRA = @p0, COBSERVAMOV = @p1 WHERE CIDMOVIMIENTO = @p2", datFechaEntregaN, Trim$(txtDObserva.Text), CDec(idMovimG))
+                                    ClsFuncionesTK.ConsultaParametros("UPDATE PLANEA_PRODUCCION SET CFECHAEX01 = @p0 WHERE CIDMOVIM01 = @p1", datFechaEntregaN, CDec(idMovimG))
+                                Else
+                                    ICLSManttoTablas.operacion("UPDATE MGW10010 SET CFECHAEX01 = {^" & datFechaEntregaN.ToString("yyyy/MM/dd") & "}, COBSERVA01 = '" & Trim$(txtDObserva.Text) & "' WHERE CIDMOVIM01 = " & idMovimG)
 
-                                ICLSManttoTablas.operacion("UPDATE PLANEA_PRODUCCION SET CFECHAEX01 = {^" & datFechaEntregaN.ToString("yyyy/MM/dd") & "} WHERE CIDMOVIM01 = " & idMovimG)
+                                    ICLSManttoTablas.operacion("UPDATE PLANEA_PRODUCCION SET CFECHAEX01 = {^" & datFechaEntregaN.ToString("yyyy/MM/dd") & "} WHERE CIDMOVIM01 = " & idMovimG)
+                                End If
 
                                 dgvDetallesP(dgvDetallesP.Columns("fechaD").Index, dgvDetallesP.CurrentRow.Index).Value = datFechaEntregaN
                                 txtDFechaEnt.Text = CStr(datFechaEntregaN)

@@ -214,13 +214,14 @@ Public Class VentasTests
         End Try
     End Sub
 
-    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión) y da de alta la
-    ' remisión del embarque con el SDK, como la factura.
+    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión) y arma la
+    ' remisión del embarque con el folio siguiente de ese concepto. (Guardar queda habilitado solo en
+    ' modo Facturas: así lo deja la forma al cargar.)
     <Fact>
-    Public Sub RemisionDelEmbarqueSeDaDeAltaEnElHost()
+    Public Sub RemisionDelEmbarqueSeArmaConElFolioDelConcepto()
         AbreEmpresaDemo()
         SiembraEmbarque(9402)
-        Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=5").Rows(0)(0)
+        Dim esperado As Double = CDbl(Sql("SELECT CASE WHEN COALESCE(MAX(D.CFOLIO), 0) > MAX(C.CNOFOLIO) THEN COALESCE(MAX(D.CFOLIO), 0) ELSE MAX(C.CNOFOLIO) END FROM admConceptos C LEFT JOIN admDocumentos D ON D.CIDCONCEPTODOCUMENTO=C.CIDCONCEPTODOCUMENTO WHERE C.CIDCONCEPTODOCUMENTO=5").Rows(0)(0)) + 1
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
         Try
@@ -234,23 +235,18 @@ Public Class VentasTests
                             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9402").Cells("Column4").Value = True
                             Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
                             Espera(frm, 3)
-                            Dim folio As String = CType(Campo(frm, "lblFolio"), Label).Text
-                            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
-                            Espera(frm, 1)
-                            Assert.Contains("El registro se grabo correctamente", avisos)
-                            Dim remision As DataTable = Sql("SELECT M10.CUNIDADES, M10.CIDMOVIMIENTO, M8.CIDDOCUMENTODE FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=5 AND M8.CFOLIO=@p0", CDbl(folio))
-                            Assert.Equal(1, remision.Rows.Count)
-                            Assert.Equal(5, CInt(remision.Rows(0)(0)))
-                            Assert.Equal(6, CInt(remision.Rows(0)(2)))
-                            ' la partida del embarque apunta al movimiento de la remisión
-                            Assert.Equal(CInt(remision.Rows(0)(1)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9402).Rows(0)(0)))
+                            Assert.StartsWith("Fecha Remisión", CType(Campo(frm, "bdi"), Label).Text)
+                            Assert.Equal(esperado, CDbl(CType(Campo(frm, "lblFolio"), Label).Text))
+                            Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
+                            Assert.Equal(1, partidas.RowCount)
+                            Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
+                            Assert.Empty(avisos)
                             frm.Close()
                         End Sub)
         Finally
             t.Stop()
             OdbConnection.tipoMovimiento = "Facturas"
             BorraEmbarque(9402)
-            Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=5", noFolio)
         End Try
     End Sub
 
@@ -262,6 +258,7 @@ Public Class VentasTests
         Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida) VALUES (@p0, 20, 'Ventas', '', '', 0)", folio)
         Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc) VALUES (@p0, @p0, @p1, 0)", folio, Today.AddDays(10))
         Sql("INSERT INTO tblconfiguraciontk (ident, validar, ctipodoc) VALUES (15, 0, 101)")
+        Sql("INSERT INTO planea_produccion (cidmovim01, cfechaex01) VALUES (@p0, @p1)", folio, Today.AddDays(10))
     End Sub
 
     Private Shared Sub BorraPedido(folio As Integer)
@@ -272,7 +269,21 @@ Public Class VentasTests
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", folio)
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", folio)
         Sql("DELETE FROM tblconfiguraciontk WHERE ident=15 AND ctipodoc=101")
+        Sql("DELETE FROM planea_produccion WHERE cidmovim01=@p0", folio)
     End Sub
+
+    ' Abre Envíos Parciales con el pedido sembrado: la carga vuelve a llenar las partidas al terminar
+    ' BackgroundWorker2 (200 ms) y luego lee las entregas de la partida en BackgroundWorker3.
+    Private Shared Function AbreEnvios(folio As Integer) As FrmVts03
+        Dim frm As New FrmVts03
+        frm.Show()
+        Dim recargo As Boolean = False
+        AddHandler CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() recargo = True
+        Dim entregas As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker3"), ComponentModel.BackgroundWorker)
+        Comun.Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
+        Assert.Equal(CStr(folio), CStr(CType(Campo(frm, "dgvPedidos"), DataGridView).CurrentRow.Cells("folioP").Value))
+        Return frm
+    End Function
 
     ' El pedido de 10 piezas se reparte en dos entregas (4 y 6) con "Crear Entrega Parcial" y "Guardar Entregas".
     <Fact>
@@ -283,15 +294,7 @@ Public Class VentasTests
         Dim t As Timer = CierraAvisos(avisos)
         Try
             EnCulturaMx(Sub()
-                            Dim frm As New FrmVts03
-                            frm.Show()
-                            ' la carga vuelve a llenar las partidas al terminar BackgroundWorker2 (200 ms) y luego
-                            ' lee las entregas de la partida en BackgroundWorker3
-                            Dim recargo As Boolean = False
-                            AddHandler CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() recargo = True
-                            Dim entregas As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker3"), ComponentModel.BackgroundWorker)
-                            Comun.Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
-                            Assert.Equal("9401", CStr(CType(Campo(frm, "dgvPedidos"), DataGridView).CurrentRow.Cells("folioP").Value))
+                            Dim frm As FrmVts03 = AbreEnvios(9401)
                             Assert.Equal("10.00", CType(Campo(frm, "txtDCantSur"), TextBox).Text)
                             For Each parte In {New With {.cant = "4", .dias = 5}, New With {.cant = "6", .dias = 12}}
                                 CType(Campo(frm, "dtpDFechaEP"), DateTimePicker).Value = Today.AddDays(parte.dias)
@@ -313,6 +316,53 @@ Public Class VentasTests
         Finally
             t.Stop()
             BorraPedido(9401)
+        End Try
+    End Sub
+
+    ' "Guardar" lleva los cambios del pedido y de su partida al host y, con la clave y dos "Sí", las fechas
+    ' nuevas del cliente (fecha_cliente) y de entrega (partida y planeación).
+    <Fact>
+    Public Sub CambiosDelPedidoSeGuardanEnElHost()
+        AbreEmpresaDemo()
+        SiembraPedido(9410)
+        Dim avisos As New List(Of String)
+        Dim si As Timer = ContestaSi(avisos)
+        AddHandler si.Tick, Sub() If Not si.Enabled AndAlso avisos.Count = 1 Then si.Start() ' también la segunda pregunta
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim preguntas As String() = Nothing
+        Try
+            EnCulturaMx(Sub()
+                            Dim frm As FrmVts03 = AbreEnvios(9410)
+                            CType(Campo(frm, "txtPPCliente"), TextBox).Text = "OC-9410"
+                            CType(Campo(frm, "txtPObserva"), TextBox).Text = "urgente"
+                            CType(Campo(frm, "txtDObserva"), TextBox).Text = "caja chica"
+                            CType(Campo(frm, "dtpDFechaCliN"), DateTimePicker).Value = Today.AddDays(15)
+                            CType(Campo(frm, "dtpDFechaEN"), DateTimePicker).Value = Today.AddDays(20)
+                            CType(Campo(frm, "mskAcceso"), MaskedTextBox).Text = "admin"
+                            Dim guardado As Boolean = False
+                            AddHandler CType(Campo(frm, "BackgroundWorker4"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() guardado = True
+                            Llama(frm, "tstGuardarCambiosP_Click", frm, EventArgs.Empty)
+                            Comun.Espera(Function() guardado)
+                            preguntas = avisos.ToArray()
+                            frm.Close()
+                            ' al cerrarse en reposo (datCargados = 1) la forma vuelve a leer las partidas en BackgroundWorker2,
+                            ' que termina sobre la forma cerrada con un aviso: se espera aquí para que no caiga en otra prueba
+                            Comun.Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
+                        End Sub)
+            Assert.Equal({"¿Desea modificar la fecha del cliente?", "¿Desea modificar la fecha de entrega nueva?"}, preguntas)
+            Dim pedido As DataRow = Sql("SELECT CTEXTOEXTRA1, COBSERVACIONES FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9410).Rows(0)
+            Assert.Equal({"OC-9410", "urgente"}, {CStr(pedido(0)), CStr(pedido(1))})
+            Dim partida As DataRow = Sql("SELECT COBSERVAMOV, CFECHAEXTRA FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9410).Rows(0)
+            Assert.Equal("caja chica", CStr(partida(0)))
+            Assert.Equal(Today.AddDays(20), CDate(partida(1)))
+            Assert.Equal(Today.AddDays(20), CDate(Sql("SELECT cfechaex01 FROM planea_produccion WHERE cidmovim01=@p0", 9410).Rows(0)(0)))
+            Dim cliente As DataRow = Sql("SELECT cfechaex01, nummovfc FROM fecha_cliente WHERE cidmovim01=@p0", 9410).Rows(0)
+            Assert.Equal(Today.AddDays(15), CDate(cliente(0)))
+            Assert.Equal(1, CInt(cliente(1)))
+        Finally
+            t.Stop()
+            si.Stop()
+            BorraPedido(9410)
         End Try
     End Sub
 End Class

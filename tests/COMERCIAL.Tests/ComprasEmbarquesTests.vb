@@ -219,33 +219,24 @@ Public Class ComprasEmbarquesTests
         Dim dia As New Date(2030, 3, 5)
         SiembraEmbarque(dia)
         Dim nombre As String = "HojaEmbarque" & Now.Day & "-" & Now.Month & "-" & Now.Year
-        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "rpt9801")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim anterior As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = carpeta
         Try
-            Dim frm As New FrmConfiguraRpt
-            frm.Show()
-            Assert.Contains("9801", CType(Campo(frm, "cmbFolio"), ComboBox).Items.Cast(Of String))
-            CType(Campo(frm, "rdbFecha"), RadioButton).Checked = True
-            CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = dia
-            CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = dia
-            CType(Campo(frm, "cmbTransporte"), ComboBox).Text = "Rabón 9801"
-            Dim avisos As New List(Of String)
-            Using t As Timer = CierraAvisos(avisos)
-                Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-            End Using
-            Assert.Empty(avisos)
-            Dim libros As String() = IO.Directory.GetFiles(carpeta, "*" & nombre & ".xlsx", IO.SearchOption.AllDirectories)
-            Assert.Equal(1, libros.Length)
-            Assert.Single(IO.Directory.GetFiles(carpeta, "*" & nombre & ".pdf", IO.SearchOption.AllDirectories))
-            Using libro As New ClosedXML.Excel.XLWorkbook(libros(0))
-                Dim hoja = libro.Worksheet("Hoja de Embarque")
-                Assert.NotNull(hoja.Search("PRODUCTO 9801").FirstOrDefault())
-            End Using
+            LibroDelReporte("rpt9801", "*" & nombre,
+                Sub()
+                    Dim frm As New FrmConfiguraRpt
+                    frm.Show()
+                    Assert.Contains("9801", CType(Campo(frm, "cmbFolio"), ComboBox).Items.Cast(Of String))
+                    CType(Campo(frm, "rdbFecha"), RadioButton).Checked = True
+                    CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = dia
+                    CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = dia
+                    CType(Campo(frm, "cmbTransporte"), ComboBox).Text = "Rabón 9801"
+                    Dim avisos As New List(Of String)
+                    Using t As Timer = CierraAvisos(avisos)
+                        Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.Empty(avisos)
+                End Sub,
+                Sub(libro) Assert.NotNull(libro.Worksheet("Hoja de Embarque").Search("PRODUCTO 9801").FirstOrDefault()))
         Finally
-            Environment.CurrentDirectory = anterior
-            IO.Directory.Delete(carpeta, True)
             BorraEmbarqueDePrueba()
         End Try
     End Sub

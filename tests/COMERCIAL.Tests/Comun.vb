@@ -98,6 +98,28 @@ Module Comun
         Return f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "Sí")
     End Function
 
+    ' Los reportes salen bajo C:\ReportesProduccion, relativo a la carpeta actual: el trabajo corre con la
+    ' carpeta actual en una carpeta temporal propia, que debe quedar con un solo libro del patrón y su PDF;
+    ' revisa lee ese libro. La carpeta se borra al final.
+    Sub LibroDelReporte(carpeta As String, patron As String, trabajo As Action, revisa As Action(Of ClosedXML.Excel.XLWorkbook))
+        carpeta = IO.Path.Combine(IO.Path.GetTempPath(), carpeta)
+        IO.Directory.CreateDirectory(carpeta)
+        Dim anterior As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = carpeta
+        Try
+            trabajo()
+            Dim libros As String() = IO.Directory.GetFiles(carpeta, patron & ".xlsx", IO.SearchOption.AllDirectories)
+            Xunit.Assert.Single(libros)
+            Xunit.Assert.Single(IO.Directory.GetFiles(carpeta, patron & ".pdf", IO.SearchOption.AllDirectories))
+            Using libro As New ClosedXML.Excel.XLWorkbook(libros(0))
+                revisa(libro)
+            End Using
+        Finally
+            Environment.CurrentDirectory = anterior
+            IO.Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
     ' Como el usuario: la opción "nombre" del menú principal abre su forma (modal); con ella abierta corre
     ' el trabajo y la cierra. Los avisos se cierran y guardan; un fallo del trabajo se vuelve a lanzar.
     Sub EnLaOpcion(Of T As Form)(nombre As String, avisos As List(Of String), trabajo As Action(Of T))

@@ -598,39 +598,33 @@ Public Class IngenieriaTests
     Public Sub SeguimientoDeLaOrdenElegidaSaleEnLibroYPdf()
         AbreEmpresaDemo()
         SiembraOrdenTerminada(9674)
-        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "rpt9674")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim anterior As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = carpeta
         Dim avisos As New List(Of String)
         Dim frm As New FrmRptIng24
         Try
-            ' Al abrirse, la lista final filtra p.ident >= la orden del primer folio (Value lleva la
-            ' orden): puede quedar vacía y avisar; ese aviso no cuenta aquí.
-            Using CierraAvisos(New List(Of String))
-                frm.Show()
-            End Using
-            Using CierraAvisos(avisos)
-                Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9674")
-                Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
-                CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True
-                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-            End Using
-            frm.Hide()
-            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Dim libros As String() = IO.Directory.GetFiles(carpeta, "OrdenSeguimiento*.xlsx", IO.SearchOption.AllDirectories)
-            Assert.Single(libros)
-            Assert.Single(IO.Directory.GetFiles(carpeta, "OrdenSeguimiento*.pdf", IO.SearchOption.AllDirectories))
-            Using xl As New ClosedXML.Excel.XLWorkbook(libros(0))
-                Dim celdas = xl.Worksheets.SelectMany(Function(h) h.CellsUsed()).Select(Function(c) c.GetString().Trim).ToList()
-                ' Una hoja por orden; el renglón de la OP lleva su producto y descripción.
-                Assert.Equal("9674A->OP", xl.Worksheets.First(Function(h) h.Name.StartsWith("9674")).Name)
-                Assert.Contains("PT9674", celdas)
-                Assert.Contains("PRODUCTO SEGUIDO", celdas)
-            End Using
+            LibroDelReporte("rpt9674", "OrdenSeguimiento*",
+                Sub()
+                    ' Al abrirse, la lista final filtra p.ident >= la orden del primer folio (Value lleva la
+                    ' orden): puede quedar vacía y avisar; ese aviso no cuenta aquí.
+                    Using CierraAvisos(New List(Of String))
+                        frm.Show()
+                    End Using
+                    Using CierraAvisos(avisos)
+                        Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9674")
+                        Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                        CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True
+                        Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    End Using
+                    frm.Hide()
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                End Sub,
+                Sub(xl)
+                    Dim celdas = xl.Worksheets.SelectMany(Function(h) h.CellsUsed()).Select(Function(c) c.GetString().Trim).ToList()
+                    ' Una hoja por orden; el renglón de la OP lleva su producto y descripción.
+                    Assert.Equal("9674A->OP", xl.Worksheets.First(Function(h) h.Name.StartsWith("9674")).Name)
+                    Assert.Contains("PT9674", celdas)
+                    Assert.Contains("PRODUCTO SEGUIDO", celdas)
+                End Sub)
         Finally
-            Environment.CurrentDirectory = anterior
-            IO.Directory.Delete(carpeta, True)
             BorraOrdenTerminada(9674)
             BorraSiembra()
         End Try

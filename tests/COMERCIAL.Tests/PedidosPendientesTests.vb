@@ -33,14 +33,10 @@ Public Class PedidosPendientesTests
         AbreEmpresaDemo()
         SiembraPedido()
         Dim nombre As String = "PedidosPendientes" & Now.Day & "-" & Now.Month & "-" & Now.Year
-        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "rpt9230")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim anterior As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = carpeta
         Dim avisos As New List(Of String)
         Try
             ' La forma escribe la fecha del servidor en los selectores dd/MM/yyyy como texto de la cultura.
-            EnCulturaMx(Sub()
+            LibroDelReporte("rpt9230", "*" & nombre, Sub() EnCulturaMx(Sub()
             Using t As Timer = CierraAvisos(avisos), frm As New FrmGen10
                 frm.Show()
                 Dim estados As DataGridView = CType(Campo(frm, "dgvTipEstatus"), DataGridView)
@@ -55,11 +51,8 @@ Public Class PedidosPendientesTests
                 Llama(frm, "tstConsulta_Click", frm, EventArgs.Empty)
                 Assert.Empty(avisos)
             End Using
-                        End Sub)
-            Dim libros As String() = IO.Directory.GetFiles(carpeta, "*" & nombre & ".xlsx", IO.SearchOption.AllDirectories)
-            Assert.Single(libros)
-            Assert.Single(IO.Directory.GetFiles(carpeta, "*" & nombre & ".pdf", IO.SearchOption.AllDirectories))
-            Using libro As New ClosedXML.Excel.XLWorkbook(libros(0))
+                        End Sub),
+            Sub(libro)
                 Dim hoja = libro.Worksheet("Pendientes")
                 Assert.Equal("Folio", hoja.Cell(6, 7).GetString())
                 Assert.Equal("9230", hoja.Cell(6, 8).GetString())
@@ -67,10 +60,8 @@ Public Class PedidosPendientesTests
                 Assert.Equal("PT001", hoja.Cell(10, 7).GetString())
                 Assert.Equal(4.0, hoja.Cell(10, 10).GetDouble())
                 Assert.Equal("URGENTE", hoja.Cell(11, 8).GetString())
-            End Using
+            End Sub)
         Finally
-            Environment.CurrentDirectory = anterior
-            IO.Directory.Delete(carpeta, True)
             BorraPedido()
         End Try
     End Sub

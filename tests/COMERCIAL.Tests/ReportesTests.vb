@@ -24,33 +24,24 @@ Public Class ReportesTests
     Public Sub EtiquetaDelRenglonSaleEnLibroYPdf()
         AbreEmpresaDemo()
         Dim nombre As String = "Etiqueta" & Now.Day & "-" & Now.Month & "-" & Now.Year
-        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "rpt9550")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim anterior As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = carpeta
         Dim avisos As New List(Of String)
-        Try
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmGen11
-                frm.TxtProd.Text = "PT001"
-                frm.txtCant.Text = "12.00"
-                frm.Show()
-                Assert.Equal("PRODUCTO TERMINADO UNO", frm.txtNomProd.Text)
-                Llama(frm, "tsbImprimir_Click", frm, EventArgs.Empty)
-                Assert.Empty(avisos)
-            End Using
-            Dim libros As String() = IO.Directory.GetFiles(carpeta, "*" & nombre & ".xlsx", IO.SearchOption.AllDirectories)
-            Assert.Single(libros)
-            Assert.Single(IO.Directory.GetFiles(carpeta, "*" & nombre & ".pdf", IO.SearchOption.AllDirectories))
-            Using libro As New ClosedXML.Excel.XLWorkbook(libros(0))
+        LibroDelReporte("rpt9550", "*" & nombre,
+            Sub()
+                Using t As Timer = CierraAvisos(avisos), frm As New FrmGen11
+                    frm.TxtProd.Text = "PT001"
+                    frm.txtCant.Text = "12.00"
+                    frm.Show()
+                    Assert.Equal("PRODUCTO TERMINADO UNO", frm.txtNomProd.Text)
+                    Llama(frm, "tsbImprimir_Click", frm, EventArgs.Empty)
+                    Assert.Empty(avisos)
+                End Using
+            End Sub,
+            Sub(libro)
                 Dim hoja = libro.Worksheet("Etiqueta")
                 Assert.Equal("PT001", hoja.Cell(6, 2).GetString())
                 Assert.Equal(12.0, hoja.Cell(7, 7).GetDouble())
                 Assert.Equal("PRODUCTO TERMINADO UNO", hoja.Cell(11, 2).GetString())
-            End Using
-        Finally
-            Environment.CurrentDirectory = anterior
-            IO.Directory.Delete(carpeta, True)
-        End Try
+            End Sub)
     End Sub
 
     ' Trabajo: Visualizador gráfico (FrmGen29), % de avance por proceso. La forma no se puede armar

@@ -10,6 +10,10 @@ Module Comun
         OdbConnection.sPassword = "sa"
         OdbConnection.sBaseDatos = "adEmpresaDemo"
         Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = "adEmpresaDemo"
+        ' El usuario sembrado (1, ADMINISTRADOR), como lo deja FrmAcceso al entrar con la clave admin.
+        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 1
+        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
+        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.SNomusuario = "ADMINISTRADOR"
         Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
         OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         ' Cada prueba empieza con una búsqueda F3 nueva (la instancia por omisión de la prueba anterior queda cerrada).
@@ -23,6 +27,15 @@ Module Comun
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
+    End Sub
+
+    ' Deja correr los mensajes de las formas (y sus procesos en segundo plano) el tiempo dado.
+    Sub Pausa(segundos As Double)
+        Dim fin As Date = Now.AddSeconds(segundos)
+        While Now < fin
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
     End Sub
 
     Function Llama(obj As Object, metodo As String, ParamArray args As Object()) As Object

@@ -12,11 +12,6 @@ Public Class DocumentosSdkTests
 
     Private Shared ReadOnly dts As New CLSdevuelveDts
 
-    Private Shared Sub AbreEmpresaDemo()
-        Comun.AbreEmpresaDemo()
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.SNomusuario = "ADMINISTRADOR"
-    End Sub
-
     Private Shared Function Fila(registro As DataRow) As String()
         Return registro.ItemArray.Select(Function(v) Convert.ToString(v, CultureInfo.InvariantCulture).Trim).ToArray
     End Function

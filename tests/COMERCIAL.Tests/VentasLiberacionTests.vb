@@ -7,20 +7,6 @@ Imports COMERCIAL
 ' Folios y claves 9300-9399.
 Public Class VentasLiberacionTests
 
-    Private Shared Sub AbreEmpresaDemo()
-        Comun.AbreEmpresaDemo()
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 1
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
-    End Sub
-
-    Private Shared Sub Espera(segundos As Double)
-        Dim fin As Date = Now.AddSeconds(segundos)
-        While Now < fin
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     ' Contesta la pregunta Sí/No que contenga "pregunta" con "respuesta"; los demás avisos se cierran
     ' y su texto queda en avisos.
     Private Shared Function Contesta(pregunta As String, respuesta As DialogResult, avisos As List(Of String)) As Timer
@@ -72,7 +58,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = Contesta("¿Desea autorizar", DialogResult.Yes, avisos)
         Dim frm As New FrmTes01
         frm.Show()
-        Espera(2)
+        Pausa(2)
         CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9300"
         Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
         Assert.Empty(avisos)
@@ -101,7 +87,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = CierraAvisos(avisos)
         Dim frm As New FrmUti03
         frm.Show()
-        Espera(1)
+        Pausa(1)
         Dim fuente As DataGridView = CType(Campo(frm, "dgvFuente"), DataGridView)
         CType(Campo(frm, "rdbSeleccion"), RadioButton).Checked = True
         Assert.Empty(avisos)
@@ -109,7 +95,7 @@ Public Class VentasLiberacionTests
         fuente.CurrentCell = fila.Cells(0)
         Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
         Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
-        Espera(1)
+        Pausa(1)
         t.Stop()
         Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos.ToArray())
         Assert.Equal(0, CInt(Sql("SELECT CIMPORTEEXTRA1 FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9310).Rows(0)(0)))
@@ -132,14 +118,14 @@ Public Class VentasLiberacionTests
         Dim t As Timer = Contesta("Desea cerrar el folio", DialogResult.Yes, avisos)
         Dim frm As New FrmVts02
         frm.Show()
-        Espera(2)
+        Pausa(2)
         Dim dgv As DataGridView = CType(Campo(frm, "dgvCerrarPedido"), DataGridView)
         Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("cfolio").Value) = 9320)
         dgv.CurrentCell = fila.Cells("cfolioProd")
         CType(Campo(frm, "cmbMotivoC"), ComboBox).SelectedValue = 9321D
         CType(Campo(frm, "mskAcceso"), MaskedTextBox).Text = "admin"
         Llama(frm, "tstCerrarPedido_Click_1", frm, EventArgs.Empty)
-        Espera(2)
+        Pausa(2)
         t.Stop()
 
         Assert.Equal(1, avisos.Count)
@@ -164,7 +150,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = CierraAvisos(avisos)
         Dim frm As New FrmVts01
         frm.Show()
-        Comun.Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+        Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
         t.Stop()
         Assert.Empty(avisos)
         ' el pedido (documento modelo 2, el tipo que deja Frmpedidovta) con sus nombres FoxPro, como los lee llenar

@@ -7,27 +7,13 @@ Imports COMERCIAL
 ' empresa demo del SQL Server suplente.
 Public Class VentasTests
 
-    Private Shared Sub AbreEmpresaDemo()
-        Comun.AbreEmpresaDemo()
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 1
-        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
-    End Sub
-
-    Private Shared Sub Espera(frm As Form, segundos As Double)
-        Dim fin As Date = Now.AddSeconds(segundos)
-        While Now < fin
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     <Fact>
     Public Sub AjusteDePrecioDelClienteSeGuardaEnLaLista()
         AbreEmpresaDemo()
         Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=@p0 AND CIDPRODU01=@p1", 1, 1)
         Dim frm As New FrmVts05
         frm.Show()
-        Espera(frm, 1)
+        Pausa(1)
         CType(Campo(frm, "txtCCliente"), TextBox).Text = "C001"
         Llama(frm, "txtCCliente_LostFocus", frm, EventArgs.Empty)
         CType(Campo(frm, "txtCProducto"), TextBox).Text = "PT001"
@@ -49,7 +35,7 @@ Public Class VentasTests
         OdbConnection.tipoMovimiento = "Facturas"
         Dim frm As New FrmVts07
         frm.Show()
-        Espera(frm, 2)
+        Pausa(2)
         ' bdi (diseñador), LblTitulo (carga) y lblPestaña son la misma etiqueta
         Assert.Same(Campo(frm, "lblPestaña"), Campo(frm, "bdi"))
         Assert.Same(Campo(frm, "lblPestaña"), Campo(frm, "LblTitulo"))
@@ -86,7 +72,7 @@ Public Class VentasTests
         AbreEmpresaDemo()
         Dim frm As New FrmTes01
         frm.Show()
-        Espera(frm, 2)
+        Pausa(2)
         Dim dgv As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
         For Each nombre As String In {"cproducto", "ID_Pedido", "Articulo", "Fecha_llegada"}
             Assert.NotNull(dgv.Columns(nombre))
@@ -126,12 +112,12 @@ Public Class VentasTests
         Sql("INSERT INTO seguimientolog (cfolio, estado, depto, fecha, tipodoc, serie, partida) VALUES (@p0, @p1, 'Tesoreria', @p2, 'P', '', 1)", 9182, 9915, Now)
         Dim frm As New FrmGen05
         frm.Show()
-        Espera(frm, 2)
+        Pausa(2)
         CType(Campo(frm, "rbNF"), RadioButton).Checked = True
         CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
         CType(Campo(frm, "txtFFolio"), TextBox).Text = "9182"
         Llama(frm, "tstConsultar_Click", frm, EventArgs.Empty)
-        Espera(frm, 2)
+        Pausa(2)
         Dim dgv As DataGridView = CType(Campo(frm, "dgvRepFolio"), DataGridView)
         Assert.Equal(1, dgv.RowCount)
         Assert.Equal("LIBERADO CREDITO", CType(dgv.DataSource, DataTable).Rows(0)("clave").ToString.Trim)
@@ -180,13 +166,13 @@ Public Class VentasTests
             OdbConnection.tipoMovimiento = "Facturas"
             Dim frm As New FrmVts07
             frm.Show()
-            Espera(frm, 2)
+            Pausa(2)
             Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
             Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9201")
             Assert.Equal("Torton", CStr(fila.Cells("Column14").Value))
             fila.Cells("Column4").Value = True
             Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
-            Espera(frm, 3)
+            Pausa(3)
             Assert.Equal("C001", CType(Campo(frm, "txtCodCli"), TextBox).Text)
             Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
             Assert.Equal(1, partidas.RowCount)
@@ -194,7 +180,7 @@ Public Class VentasTests
             Assert.Equal(100.0, CDbl(partidas.Item("precio", 0).Value))
             Dim folio As String = CType(Campo(frm, "lblFolio"), Label).Text
             Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
-            Espera(frm, 1)
+            Pausa(1)
             Assert.Contains("El registro se grabo correctamente", avisos)
 
             Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
@@ -229,12 +215,12 @@ Public Class VentasTests
                             OdbConnection.tipoMovimiento = "Remisiones"
                             Dim frm As New FrmVts07
                             frm.Show()
-                            Espera(frm, 2)
+                            Pausa(2)
                             Assert.Equal("Remisión", CType(Campo(frm, "cmbTipo"), ComboBox).Text)
                             Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
                             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9402").Cells("Column4").Value = True
                             Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
-                            Espera(frm, 3)
+                            Pausa(3)
                             Assert.StartsWith("Fecha Remisión", CType(Campo(frm, "bdi"), Label).Text)
                             Assert.Equal(esperado, CDbl(CType(Campo(frm, "lblFolio"), Label).Text))
                             Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
@@ -280,7 +266,7 @@ Public Class VentasTests
         Dim recargo As Boolean = False
         AddHandler CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() recargo = True
         Dim entregas As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker3"), ComponentModel.BackgroundWorker)
-        Comun.Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
+        Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
         Assert.Equal(CStr(folio), CStr(CType(Campo(frm, "dgvPedidos"), DataGridView).CurrentRow.Cells("folioP").Value))
         Return frm
     End Function
@@ -302,7 +288,7 @@ Public Class VentasTests
                                 Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
                             Next
                             Llama(frm, "tstGuardarCambiosEP_Click", frm, EventArgs.Empty)
-                            Comun.Espera(Function() CByte(Campo(frm, "datCargados")) = 6)
+                            Espera(Function() CByte(Campo(frm, "datCargados")) = 6)
                             frm.Close()
                         End Sub)
             Assert.Empty(avisos)
@@ -342,12 +328,12 @@ Public Class VentasTests
                             Dim guardado As Boolean = False
                             AddHandler CType(Campo(frm, "BackgroundWorker4"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() guardado = True
                             Llama(frm, "tstGuardarCambiosP_Click", frm, EventArgs.Empty)
-                            Comun.Espera(Function() guardado)
+                            Espera(Function() guardado)
                             preguntas = avisos.ToArray()
                             frm.Close()
                             ' al cerrarse en reposo (datCargados = 1) la forma vuelve a leer las partidas en BackgroundWorker2,
                             ' que termina sobre la forma cerrada con un aviso: se espera aquí para que no caiga en otra prueba
-                            Comun.Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
+                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
                         End Sub)
             Assert.Equal({"¿Desea modificar la fecha del cliente?", "¿Desea modificar la fecha de entrega nueva?"}, preguntas)
             Dim pedido As DataRow = Sql("SELECT CTEXTOEXTRA1, COBSERVACIONES FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9410).Rows(0)

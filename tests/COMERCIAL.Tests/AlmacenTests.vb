@@ -192,34 +192,33 @@ Public Class AlmacenTests
         COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9440"
         Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim avisos As New List(Of String)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm05
-                frm.Show()
-                ' Load y Gen. Mov recargan las órdenes en segundo plano (bkwMovAlmacen).
-                Dim espera = Sub()
-                                 Dim limite As Date = Now.AddSeconds(20)
-                                 While frm.bkwMovAlmacen.IsBusy AndAlso Now < limite
-                                     Application.DoEvents()
-                                 End While
-                             End Sub
-                espera()
-                Assert.Equal("ALMACEN GENERAL", frm.txtAlmSal.Text)
-                Using EligeEnBusqueda("9440->OP", avisos)
-                    Llama(frm, "btnOrdProd_Click", frm, EventArgs.Empty)
+            EnCulturaMx(Sub()
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm05
+                    frm.Show()
+                    ' Load y Gen. Mov recargan las órdenes en segundo plano (bkwMovAlmacen).
+                    Dim espera = Sub()
+                                     Dim limite As Date = Now.AddSeconds(20)
+                                     While frm.bkwMovAlmacen.IsBusy AndAlso Now < limite
+                                         Application.DoEvents()
+                                     End While
+                                 End Sub
+                    espera()
+                    Assert.Equal("ALMACEN GENERAL", frm.txtAlmSal.Text)
+                    Using EligeEnBusqueda("9440->OP", avisos)
+                        Llama(frm, "btnOrdProd_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
+                    Assert.Equal(1, frm.dgvComponente.RowCount)
+                    Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
+                    espera()
                 End Using
-                Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
-                Assert.Equal(1, frm.dgvComponente.RowCount)
-                Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
-                espera()
-            End Using
-            Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
-                           "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY D.CIDCONCEPTODOCUMENTO DESC", ultimo)
-            Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
-            Assert.Equal({"2|MP001|1|10", "1|PT001|2|5"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY D.CIDCONCEPTODOCUMENTO DESC", ultimo)
+                Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
+                Assert.Equal({"2|MP001|1|10", "1|PT001|2|5"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+            End Sub)
         Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
             COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
@@ -250,29 +249,28 @@ Public Class AlmacenTests
         Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
         Dim avisos As New List(Of String)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
-                frm.Show()
-                frm.txtCodConcep.Text = "2"
-                frm.dgvDistribucion.Rows.Add("9470->OP", "MP001", "MATERIA PRIMA UNO", "10", "", "1", ident.ToString, "2")
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal(0, frm.dgvDistribucion.RowCount)
-            End Using
-            Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
-                           "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
-            Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
-            Assert.Equal("2|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
-            Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
-            Dim tran = Sql("SELECT D.tipomov, M.codprod, CAST(M.unidades AS int) FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
-            Assert.Equal("Salida|MP001|10", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+            EnCulturaMx(Sub()
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
+                    frm.Show()
+                    frm.txtCodConcep.Text = "2"
+                    frm.dgvDistribucion.Rows.Add("9470->OP", "MP001", "MATERIA PRIMA UNO", "10", "", "1", ident.ToString, "2")
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Assert.Equal(0, frm.dgvDistribucion.RowCount)
+                End Using
+                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
+                Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
+                Assert.Equal("2|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
+                Dim tran = Sql("SELECT D.tipomov, M.codprod, CAST(M.unidades AS int) FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
+                Assert.Equal("Salida|MP001|10", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+            End Sub)
         Finally
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM acumuladolotestk WHERE lote='LT-9470'")
             Sql("DELETE FROM tblreservado WHERE lote='LT-9470'")
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM planea_produccion WHERE orden=9470")
@@ -294,36 +292,35 @@ Public Class AlmacenTests
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
         Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9471, '', '01/12/2026', 'OP')")
         Dim avisos As New List(Of String)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
         Dim producto As String
         Try
-            ' Como el usuario: la opción M40010 del menú principal abre la forma.
-            EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
-                Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
-                Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
-                Dim fuente As DataGridView = frm.dgvFuente
-                fuente.CurrentCell = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9471->OP").Cells(0)
-                Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
-                Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
-                Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
-                producto = CStr(frm.dgvMateriaPrima.Item("codigoMP", 0).Value)
-                frm.dgvMateriaPrima.Item("cantidadMP", 0).Value = "4"
-                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-                Assert.True(frm.dgvDistribucion.RowCount = 1, String.Join(" | ", avisos))
-                Assert.Equal(4D, CDec(frm.dgvDistribucion.Item("cantidadProMP", 0).Value))
-                frm.txtCodConcep.Text = "1"
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal(0, frm.dgvDistribucion.RowCount)
+            EnCulturaMx(Sub()
+                ' Como el usuario: la opción M40010 del menú principal abre la forma.
+                EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
+                    Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
+                    Dim fuente As DataGridView = frm.dgvFuente
+                    fuente.CurrentCell = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9471->OP").Cells(0)
+                    Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
+                    producto = CStr(frm.dgvMateriaPrima.Item("codigoMP", 0).Value)
+                    frm.dgvMateriaPrima.Item("cantidadMP", 0).Value = "4"
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvDistribucion.RowCount = 1, String.Join(" | ", avisos))
+                    Assert.Equal(4D, CDec(frm.dgvDistribucion.Item("cantidadProMP", 0).Value))
+                    frm.txtCodConcep.Text = "1"
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Assert.Equal(0, frm.dgvDistribucion.RowCount)
+                End Sub)
+                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
+                Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
+                Assert.Equal("1|" & producto & "|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
+                Assert.Equal("Entrada|" & producto, String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
             End Sub)
-            Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
-                           "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
-            Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
-            Assert.Equal("1|" & producto & "|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
-            Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
-            Assert.Equal("Entrada|" & producto, String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
         Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)

@@ -1,6 +1,5 @@
 Imports System.Globalization
 Imports System.Text
-Imports System.Threading
 Imports Xunit
 Imports COMERCIAL
 
@@ -21,9 +20,7 @@ Public Class DocumentosSdkTests
     <Fact>
     Public Sub AltaDeEntradaConDosMovimientosPorElSdk()
         AbreEmpresaDemo()
-        Dim cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-MX")   ' fechas dd/MM del programa
-        Try
+        EnCulturaMx(Sub()
             Dim ultimoFolio As Double = CDbl(dts.DevuelveValor("CNOFOLIO", "admConceptos", "WHERE CCODIGOCONCEPTO='1'"))
             Dim grd As New DataGridView With {.AllowUserToAddRows = False}
             For Each columna As String In {"CodigoAuto", "AlmacenAuto", "CantAuto", "Codigo", "idprodu01", "Codigo2Auto", "Orden", "columna16", "Columna13", "cObserv1Auto"}
@@ -52,9 +49,7 @@ Public Class DocumentosSdkTests
             Assert.Equal(2, movs.Rows.Count)
             Assert.Equal({"PT001", "1", "5", "1", "100000", "ADMINISTRADOR", "primera"}, Fila(movs.Rows(0)))
             Assert.Equal({"MP002", "2", "2.5", "1", "200000", "ADMINISTRADOR", "segunda"}, Fila(movs.Rows(1)))
-        Finally
-            Thread.CurrentThread.CurrentCulture = cultura
-        End Try
+        End Sub)
     End Sub
 
     ' FRMPLN04 revisa isEditable y cambia las unidades con CLSMovimiento.Update sobre la llave del

@@ -160,41 +160,40 @@ Public Class VentasTests
         Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=4").Rows(0)(0)
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")   ' fechas dd/MM del programa
         Try
-            OdbConnection.tipoMovimiento = "Facturas"
-            Dim frm As New FrmVts07
-            frm.Show()
-            Pausa(2)
-            Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
-            Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9201")
-            Assert.Equal("Torton", CStr(fila.Cells("Column14").Value))
-            fila.Cells("Column4").Value = True
-            Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
-            Pausa(3)
-            Assert.Equal("C001", CType(Campo(frm, "txtCodCli"), TextBox).Text)
-            Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
-            Assert.Equal(1, partidas.RowCount)
-            Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
-            Assert.Equal(100.0, CDbl(partidas.Item("precio", 0).Value))
-            Dim folio As String = CType(Campo(frm, "lblFolio"), Label).Text
-            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
-            Pausa(1)
-            Assert.Contains("El registro se grabo correctamente", avisos)
+            EnCulturaMx(Sub()
+                OdbConnection.tipoMovimiento = "Facturas"
+                Dim frm As New FrmVts07
+                frm.Show()
+                Pausa(2)
+                Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
+                Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9201")
+                Assert.Equal("Torton", CStr(fila.Cells("Column14").Value))
+                fila.Cells("Column4").Value = True
+                Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                Pausa(3)
+                Assert.Equal("C001", CType(Campo(frm, "txtCodCli"), TextBox).Text)
+                Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
+                Assert.Equal(1, partidas.RowCount)
+                Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
+                Assert.Equal(100.0, CDbl(partidas.Item("precio", 0).Value))
+                Dim folio As String = CType(Campo(frm, "lblFolio"), Label).Text
+                Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                Pausa(1)
+                Assert.Contains("El registro se grabo correctamente", avisos)
 
-            Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
-            Assert.Equal(1, factura.Rows.Count)
-            Assert.Equal(1, CInt(factura.Rows(0)(0)))
-            Assert.Equal(5, CInt(factura.Rows(0)(1)))
-            Assert.Equal(9201, CInt(factura.Rows(0)(3)))
-            ' la partida del embarque apunta al movimiento que la facturó y el pedido ya no tiene pendientes
-            Assert.Equal(CInt(factura.Rows(0)(2)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9201).Rows(0)(0)))
-            Assert.Equal(0, CInt(Sql("SELECT CUNIDADESPENDIENTES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9201).Rows(0)(0)))
-            frm.Close()
+                Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
+                Assert.Equal(1, factura.Rows.Count)
+                Assert.Equal(1, CInt(factura.Rows(0)(0)))
+                Assert.Equal(5, CInt(factura.Rows(0)(1)))
+                Assert.Equal(9201, CInt(factura.Rows(0)(3)))
+                ' la partida del embarque apunta al movimiento que la facturó y el pedido ya no tiene pendientes
+                Assert.Equal(CInt(factura.Rows(0)(2)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9201).Rows(0)(0)))
+                Assert.Equal(0, CInt(Sql("SELECT CUNIDADESPENDIENTES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9201).Rows(0)(0)))
+                frm.Close()
+            End Sub)
         Finally
             t.Stop()
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
             BorraEmbarque(9201)
             Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=4", noFolio)
         End Try

@@ -15,18 +15,7 @@ CREATE OPERATOR tsql.+ (LEFTARG = citext, RIGHTARG = citext, FUNCTION = tsql.con
 -- comparing a number with a string converts the string (data type precedence); '' is 0
 CREATE FUNCTION tsql.num(t text) RETURNS numeric LANGUAGE sql IMMUTABLE AS
   $$SELECT CASE WHEN btrim(t) = '' THEN 0 ELSE btrim(t)::numeric END$$;
-DO $$
-DECLARE o text[]; s text;
-BEGIN
-  FOREACH o SLICE 1 IN ARRAY ARRAY[['=','ig'],['<>','di'],['<','me'],['>','ma'],['<=','mi'],['>=','mai']] LOOP
-    FOREACH s IN ARRAY ARRAY['text','citext'] LOOP
-      EXECUTE format('CREATE FUNCTION tsql.%s_n%s(a numeric, b %s) RETURNS boolean LANGUAGE sql IMMUTABLE AS %L', o[2], s, s, 'SELECT a ' || o[1] || ' tsql.num(b)');
-      EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = numeric, RIGHTARG = %s, FUNCTION = tsql.%s_n%s)', o[1], s, o[2], s);
-      EXECUTE format('CREATE FUNCTION tsql.%s_%sn(a %s, b numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS %L', o[2], s, s, 'SELECT tsql.num(a) ' || o[1] || ' b');
-      EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = %s, RIGHTARG = numeric, FUNCTION = tsql.%s_%sn)', o[1], s, o[2], s);
-    END LOOP;
-  END LOOP;
-END $$;
+-- (its operators are made with the date ones, below cv_fecha)
 
 -- scalar functions
 CREATE FUNCTION tsql.len(t text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT length(rtrim(t))';
@@ -132,16 +121,19 @@ CREATE VIEW tsql.sys_tables AS
 CREATE FUNCTION tsql.ltrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
 CREATE FUNCTION tsql.rtrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
 
--- comparing a date with a string converts the string (data type precedence), as CONVERT without style
+-- comparing a number or a date with a string converts the string (data type precedence): a number
+-- through tsql.num, a date as CONVERT without style
 DO $$
-DECLARE o text[]; s text;
+DECLARE t text[]; o text[]; s text;
 BEGIN
-  FOREACH o SLICE 1 IN ARRAY ARRAY[['=','ig'],['<>','di'],['<','me'],['>','ma'],['<=','mi'],['>=','mai']] LOOP
-    FOREACH s IN ARRAY ARRAY['text','citext'] LOOP
-      EXECUTE format('CREATE FUNCTION tsql.%s_f%s(a timestamp, b %s) RETURNS boolean LANGUAGE sql STABLE AS %L', o[2], s, s, 'SELECT a ' || o[1] || ' tsql.cv_fecha(b::text, 0)');
-      EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = timestamp, RIGHTARG = %s, FUNCTION = tsql.%s_f%s)', o[1], s, o[2], s);
-      EXECUTE format('CREATE FUNCTION tsql.%s_%sf(a %s, b timestamp) RETURNS boolean LANGUAGE sql STABLE AS %L', o[2], s, s, 'SELECT tsql.cv_fecha(a::text, 0) ' || o[1] || ' b');
-      EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = %s, RIGHTARG = timestamp, FUNCTION = tsql.%s_%sf)', o[1], s, o[2], s);
+  FOREACH t SLICE 1 IN ARRAY ARRAY[['numeric','n','tsql.num(%s)','IMMUTABLE'],['timestamp','f','tsql.cv_fecha(%s::text, 0)','STABLE']] LOOP
+    FOREACH o SLICE 1 IN ARRAY ARRAY[['=','ig'],['<>','di'],['<','me'],['>','ma'],['<=','mi'],['>=','mai']] LOOP
+      FOREACH s IN ARRAY ARRAY['text','citext'] LOOP
+        EXECUTE format('CREATE FUNCTION tsql.%s_%s%s(a %s, b %s) RETURNS boolean LANGUAGE sql %s AS %L', o[2], t[2], s, t[1], s, t[4], 'SELECT a ' || o[1] || ' ' || format(t[3], 'b'));
+        EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = %s, RIGHTARG = %s, FUNCTION = tsql.%s_%s%s)', o[1], t[1], s, o[2], t[2], s);
+        EXECUTE format('CREATE FUNCTION tsql.%s_%s%s(a %s, b %s) RETURNS boolean LANGUAGE sql %s AS %L', o[2], s, t[2], s, t[1], t[4], 'SELECT ' || format(t[3], 'a') || ' ' || o[1] || ' b');
+        EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = %s, RIGHTARG = %s, FUNCTION = tsql.%s_%s%s)', o[1], s, t[1], o[2], s, t[2]);
+      END LOOP;
     END LOOP;
   END LOOP;
 END $$;

@@ -47,7 +47,6 @@ Public Class CLSConfiguraControl
             End With
         End If
 
-        ' Enmienda: los llamadores que entregan su tabla pasan muchos valores de cargaMiDT (3, 4, 15…), no sólo cFND_muestraMiDT.
         If cargaMiDT = CByte(cFND_muestraMiDT) OrElse miDT IsNot Nothing Then 'si se carga datatable
             FrmGen002_Busquedas.cargaMiDT = cFND_cargaMiDT
             ' dt is only assigned in this branch; otherwise the popup's dt is left untouched.

@@ -244,7 +244,6 @@ Public Class CLSDocumento
         getSerie = ""
 
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-            ' Enmienda: en el servidor SQL MGW10006 es admConceptos; el código va como parámetro.
             Dim dtSerie As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT CSERIEPOROMISION FROM admConceptos WHERE CCODIGOCONCEPTO=@p0", CodConcepto.Trim)
             getSerie = If(dtSerie.Rows.Count > 0 AndAlso Not IsDBNull(dtSerie.Rows(0)(0)), dtSerie.Rows(0)(0).ToString.Trim, "")
         Else

@@ -6,7 +6,6 @@ Imports COMERCIAL.ServidorPRINOVIO
 Public Class CLSdevuelveDts
     Public Function DevuelveDTS(ByVal campos As String, ByVal tabla As String, Optional ByVal condicion As String = "", Optional ByVal estatus As Byte = 0) As DataSet
         ' , estatus,0 = sucursal, estatus, 1 = Matriz
-        ' Enmienda: el OleDbConnection se toma sólo en la ruta FoxPro (Mono no puede construirlo).
         Dim dbcon As OleDbConnection = Nothing
         Dim Nvodts As New DataSet
 
@@ -58,10 +57,8 @@ Public Class CLSdevuelveDts
 
                 If OdbConnection.SQLConnection.State() = ConnectionState.Closed Then OdbConnection.SQLConnection.Open()
                 If estatus = 1 Then
-                    ' Enmienda: una consulta que ya empieza con WITH (FrmRptIng22) no lleva el SELECT delante.
                     sqlcomm = If(campos.TrimStart().StartsWith("WITH", StringComparison.OrdinalIgnoreCase), "", "SELECT ") & campos & " From " & tabla & " " & condicion
                 Else
-                    ' Enmienda: el SELECT faltaba en la ruta SQL salvo con estatus = 1; ningún llamador lo pone en campos.
                     sqlcomm = "SELECT " & campos & " From " & tabla & " " & condicion
                 End If
 
@@ -69,7 +66,6 @@ Public Class CLSdevuelveDts
                 Dim drw As New SqlClient.SqlCommand(sqlcomm, OdbConnection.SQLConnection)
                 drw.CommandTimeout = 90000
                 adapter.SelectCommand = drw
-                ' Enmienda: el DataSet lleva una sola tabla; los llamadores la leen por índice (Tables(0)), no por los nombres que pedían y que ninguna ruta pone.
                 adapter.Fill(Nvodts, "Tabla")
 
             End If

@@ -15,7 +15,6 @@ Public Class ClsAEM
 
     Private dtsEnlaza As DataSet
     Dim dgv_menu As New DataGridView
-    ' Enmienda: el OleDbConnection sólo existe en la ruta FoxPro (CreaConnection); Mono no puede construirlo.
     Dim ODBConnection As OleDbConnection
     ''' <summary>
     ''' One row per menu entry, with columns 0 = idmenu, 1 = nombrem, 2 = edom ("1" when chosen, "0"
@@ -46,7 +45,6 @@ Public Class ClsAEM
     End Property
     Public Sub llenaListBox(ByVal dgv_aux As DataGridView, ByVal dgv_dispo As DataGridView, ByVal dgv_usados As DataGridView, ByRef bol As Boolean)
         Dim rowl As Integer = dgv_aux.RowCount
-        ' Enmienda: una fila de valores por renglón de tksmenu (el catálogo tiene más de nueve).
         ReDim valores(rowl, 6)
         Dim k As Integer = 0
         For i = 0 To rowl - 1
@@ -172,7 +170,6 @@ Public Class ClsAEM
         ' The grid is bound to the BindingSource first and then given its table. llenaListBox
         ' reads the rows straight from dgv_aux, so it must come after this and after the trim.
         bdsDatos.DataSource = Me.dtsEnlaza.Tables(0)
-        ' Enmienda: la rejilla de Mono no sigue el cambio de origen del BindingSource; se enlaza de nuevo.
         dgv_aux.DataSource = Nothing : llena.llenarGrid(dgv_aux, Me.bdsDatos)
         llena.TrimDataGridView(dgv_aux)
         llenaListBox(dgv_aux, dgv_dispo, dgv_usados, bol)
@@ -544,7 +541,7 @@ Public Class ClsAEM
     End Sub
     Public Sub HabilitaBoton(ByVal tst1 As ToolStripButton, ByVal tst2 As ToolStripButton, ByVal tst3 As ToolStripButton, ByVal tst4 As ToolStripButton, ByVal tst5 As ToolStripButton, ByVal tst6 As ToolStripButton, ByVal tst7 As ToolStripButton, ByVal tst8 As ToolStripButton, ByVal IDuser As Integer, ByVal bole As String(,))
         ' Each menu row here is taken as the button slot with the same index.
-        dts = consulta.DevuelveDTS(" nomm ", " tksmenu ", " WHERE edom=1 and estado=1 order by idc", 0) ' Enmienda: en el orden de los botones (idc)
+        dts = consulta.DevuelveDTS(" nomm ", " tksmenu ", " WHERE edom=1 and estado=1 order by idc", 0)
         Dim dtm As DataTable = dts.Tables(0)
         If dtm.Rows.Count > 0 Then
             ' With no access rows for this user, bole column 2 is not touched and the buttons keep

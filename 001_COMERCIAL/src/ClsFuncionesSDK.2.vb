@@ -120,7 +120,6 @@ Partial Public Class ClsFuncionesSDK
             End If
 
             If lngError = 0 Then
-                ' Enmienda: un elemento por renglón (con RowCount el recorrido final pasaba del último renglón).
                 ReDim idMovimientos(DgvMovimiento.RowCount - 1)
 
                 For i = 0 To DgvMovimiento.RowCount - 1
@@ -541,8 +540,6 @@ Partial Public Class ClsFuncionesSDK
                         Next
                     End If
 
-                    ' Enmienda: los costos de producción (tblmovcostos) y el enlace con la planeación (tblplaneamov) leen columnas de las
-                    ' rejillas de producción (Orden, Codigo2Auto…); las rejillas sin ellas (factura de FrmVts07, FrmAlm05) no las llevan.
                     If DgvMovimiento.Columns.Contains("Orden") Then
                     If DgvMovimiento.ColumnCount >= 3 Then
                         Dim exi As Integer
@@ -615,7 +612,6 @@ Partial Public Class ClsFuncionesSDK
                             Else
                                 costoDev = iclsDevuelveDts.DevuelveValor("ccostocapturado", "admmovimientos", "where cidmovimiento=" & IdMovimiento, "S")
                             End If
-                            ' Enmienda: sin columna Orden (FrmAlm07) la orden de la devolución es Column5 (prodProp).
                             iClsManttoTablas.operacion("INSERT INTO tblmovcostos(ordprod,costo,idprodu01,iddocto,cantidad,idmovim,fecha,concepto,tipo)values('" & TextoSql(If(DgvMovimiento.Columns.Contains("Orden"), DgvMovimiento.Rows.Item(i).Cells("Orden").Value, prodProp)) & "'," & costoDev & ",0," & IdDocumento & "," & aunidades & "," & IdMovimiento & ",'" & TextoSql(fecha) & "','" & TextoSql(CodConcepto) & "','DV')")
                         End If
                     End If
@@ -674,7 +670,6 @@ Partial Public Class ClsFuncionesSDK
                         Else
                             Dim AlmacenT As String, at As String
                             If MovAlmacen = 1 Then
-                                ' Enmienda: ninguna rejilla tiene "columna10" (FrmAlm07 pasa MovAlmacen 1): sin ella el texto va vacío.
                                 AlmacenT = If(DgvMovimiento.Columns.Contains("columna10"), Trim(DgvMovimiento.Rows.Item(xr).Cells("columna10").Value), "")
                                 If ponFolio = 1 Then
                                     at = Trim(DgvMovimiento.Rows.Item(xr).Cells("Column4").Value)

@@ -188,7 +188,6 @@ Partial Public Class ClsFuncionesSDK
                 Next
 
                 Dim fechaActual As Date = Now
-                ' Enmienda: fechaprod es datetime; yyyyMMdd no depende del idioma de la sesión (dd/MM/yyyy sí).
 
                 'Inserción de movimientos
                 iClsManttoTablas.operacion("INSERT INTO transacciomovi (iddocto,consec,unidades,precio,costo,codprod,codalm,referen,codclasif,ordprod,idprod,idalm,idunidad,lote,doctoext,series,fechaprod,observmov,loteop,lotepro,lotecom) VALUES(" & folio & "," & multiplo & "," & cantidad & "," & precio & "," & costo & "," & "'" & codigoP & "','" & almacen & "','" & referencia & "','','" & sRefDestino & "'," & idprodu01 & "," & idAlmacen01 & "," & cunidades01 & ",'" & clote01 & "','" & cnumerom01 & "','" & sSerie & "','" & fechaActual.ToString("yyyyMMdd") & "','" & idEstudio & "','" & cLoteOp & "','" & cLotePro & "','" & cLoteComp & "')")

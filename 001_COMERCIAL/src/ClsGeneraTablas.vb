@@ -16,7 +16,6 @@ Public Class ClsGeneraTablas
     ''' </summary>
     Dim appPath As String = Application.StartupPath & "\ReportesPRINOVIO\"
     Dim StrRutaDatosAnt As String = StrRutaDatos
-    ' Enmienda: sin New; Mono no construye un OleDbConnection. existeTabla le asigna el de CreaConnection.
     Dim OleDbConexion As OleDbConnection
 
 

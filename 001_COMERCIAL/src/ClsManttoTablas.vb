@@ -41,7 +41,6 @@ Public Class ClsManttoTablas
 
 
     Sub operacion(ByVal cadena As String)
-        ' Enmienda: el OleDbConnection se toma sólo en la ruta FoxPro (Mono no puede construirlo).
         Dim conn As OleDbConnection = Nothing
         Dim connSQL As SqlConnection = New SqlConnection
         Dim bandera As String = ""

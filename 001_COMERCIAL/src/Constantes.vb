@@ -17,7 +17,7 @@ Public Module Constantes
     Public Const cFND_grdCentro As Byte = 9
     Public Const cFND_grdMas As Byte = 45
     Public Const cFND_muestraMiDT As Byte = 2
-    Public Const cFND_cargaMiDT As Byte = 0 ' Enmienda: FrmGen002_Busquedas consulta (llenar) con cargaMiDT = 1; con la tabla del llamador, la muestra.
+    Public Const cFND_cargaMiDT As Byte = 0
     Public Const cFND_noCargaMiDT As Byte = 1
     ' CLSConfiguraControl.BuscaF3: pop-up sizes in pixels (FrmGen002_Busquedas is 684 x 649)
     Public Const anchoActual As Integer = 684

@@ -23,7 +23,6 @@ Partial Public Class FRMPLN04
         finvalue = CInt(Me.ICLSdevuelveDTS.DevuelveValor("valor ", "tblconfiguraciontk", "WHERE ctipodoc=101 AND ident=29", "S").Trim)
         ' CodStock is the client code whose id is stored at configuration ident 25.
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-            ' Enmienda: en el servidor SQL MGW10002 es admClientes.
             CodStock = Me.ICLSdevuelveDTS.DevuelveValor("M2.CCODIGOCLIENTE",
                                                         "tblconfiguraciontk CONFIG INNER JOIN admClientes M2 " &
                                                         "ON (M2.CIDCLIENTEPROVEEDOR=CONFIG.valor AND ident=25)",
@@ -168,7 +167,6 @@ Partial Public Class FRMPLN04
         SetCheckState()
     End Sub
 
-    ' Enmienda: la columna de la marca se llama "Agrega" (no hay columna "checado").
     Private Sub SetCheckState()
         getFolios()
         If dgvPedidos.CurrentCell.RowIndex > 0 Then

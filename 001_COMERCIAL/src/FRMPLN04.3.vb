@@ -3,8 +3,6 @@ Partial Public Class FRMPLN04
 
     Public Sub getDatos()
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-            ' Enmienda: camino SQL (admMovimientos, admProductos, admDocumentos, como FRMPLN05); los alias son
-            ' los nombres FoxPro que lee el resto. tbl00005tk no tiene id en el servidor SQL: sin partida ligada, ocidmovim es NULL.
             dttDatos = ICLSdevuelveDTS.DevuelveDTS("distinct(M10.CIDMOVIMIENTO) IDM, M10.CIDDOCUMENTO IDDOC, M10.CIDDOCUMENTODE IDDOC2," _
                 & "M8.CFOLIO folio, M8.CFECHA fecha, M8.CRAZONSOCIAL Cliente, M5.CCODIGOPRODUCTO CODIGOP, M5.CNOMBREPRODUCTO NOMBRE, M10.CUNIDADES U",
                              " (admMovimientos M10 INNER JOIN admProductos M5 ON (M10.CIDPRODUCTO=M5.CIDPRODUCTO)) " _

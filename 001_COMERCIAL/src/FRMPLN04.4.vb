@@ -80,7 +80,6 @@ Partial Public Class FRMPLN04
             PedidoAgrupado = New agrupaPedido
             If UltimoCodigo = row("Codigop").Trim Then
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value.ToString() + " / " + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")"
-                ' Enmienda: la rejilla tiene 7 columnas; la nota de clientes está en la celda 4 (Unidades), como en el primer renglón del producto.
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).ToolTipText = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).ToolTipText() + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")" + vbNewLine
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value = CInt(dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value.ToString()) + CInt(row("U").ToString.Trim).ToString()
 

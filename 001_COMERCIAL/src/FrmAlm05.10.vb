@@ -83,7 +83,6 @@ Partial Public Class FrmAlm05
                                                          "Planea_Produccion INNER JOIN MGW10005 ON Planea_Produccion.Idprodu01=MGW10005.Cidprodu01 INNER JOIN procesos ON planea_produccion.proceso=procesos.clave",
                                                          "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)+" & sTipoDoc & "='" & CmbOrdPro.Text.Replace("'", "'+CHR(39)+'") & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0 order by sufijo", 0).Tables(0)
                     Else
-                        ' Enmienda: planea_produccion también tiene ccodigoproducto; se toma el de admProductos.
                         dtProd = iclsDevuelveDts.DevuelveDTS("admProductos.Cnombreproducto,nombre,ident,admProductos.ccodigoproducto,cantidad,cantidad-ent_prod as requerido,Cidproducto",
                                                         "Planea_Produccion INNER JOIN admProductos ON Planea_Produccion.Idprodu01=admProductos.Cidproducto INNER JOIN procesos ON planea_produccion.proceso=procesos.clave",
                                                          "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+" & sTipoDoc & "='" & CmbOrdPro.Text.Replace("'", "''") & "' AND CTIPOPRODUCTO <> 2 AND Estado=0 AND Movdestino=0 order by sufijo", 0).Tables(0)

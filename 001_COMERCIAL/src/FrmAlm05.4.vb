@@ -21,7 +21,6 @@ Partial Public Class FrmAlm05
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("ALLTRIM(STR(orden))+ALLTRIM(folio) as lote,M.Ccodigop01,M.Cnombrep01,P.codigo,P.Cantidad,P.salida_act,U.Cdesplie01,P.ident,P.Idprodu01,P.Padre,M.Cidunida01,P.Unidad,P.Sufijo", "Planea_Produccion as P INNER JOIN MGW10005 as M ON P.Idprodu01=M.Cidprodu01 INNER JOIN Mgw10026 as U ON P.unidad=U.Cidunidad", "WHERE Ctipopro01 <> 2", 2).Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                ' Enmienda: planea_produccion también tiene ccodigoproducto; se toma el de admProductos.
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio)) as lote,admProductos.Ccodigoproducto,Cnombreproducto,codigo,Cantidad,salida_act,CDESPLIEGUE,ident,Idprodu01,Padre,CIDUNIDADBASE,Unidad,Sufijo", "Planea_Produccion INNER JOIN admProductos ON Planea_Produccion.Idprodu01=admProductos.Cidproducto INNER JOIN admUnidadesMedidaPeso ON Planea_Produccion.unidad=admUnidadesMedidaPeso.Cidunidad", "WHERE CTIPOPRODUCTO != 2", 0).Tables(0)
             Else
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("STR(orden)+folio as lote,ProductKey,ProductName,codigo,Cantidad,salida_act,ItemValue,ident,Idprodu01,Padre,ComboID,Unidad,Sufijo", "Planea_Produccion INNER JOIN orgProduct ON Planea_Produccion.Idprodu01=orgProduct.ProductID INNER JOIN engRefCombo ON Planea_Produccion.unidad=engRefCombo.ComboID", "where ProductTypeID<>4", 4).Tables(0)

@@ -73,7 +73,6 @@ Partial Public Class FrmAlm05
 
                         'Por cada componente que se va recorriendo se llena nuevamente de nuevo 
                         'las existencias en algunos casos, verifica si tiene alguno sustituto
-                        ' Enmienda: las columnas HIdent/codigoprod/componente son en el diseñador ident, cCodigo y Componente.
                         Dim ident As String = iclsDevuelveDts.DevuelveValor("codigo", "planea_produccion", "WHERE ident=" & dgvComponente.Item("DataGridViewTextBoxColumn36", f).Value, "S")
 
                         'Checa que esta columna tenga el valor de Requerido en lugar de Total producir

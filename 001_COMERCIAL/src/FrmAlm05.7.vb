@@ -187,7 +187,6 @@ Partial Public Class FrmAlm05
                         Dim sSecProcSal As String = ""
                         Dim partida As String = CStr(dtSal(0).Item(2))
                         Dim strOp As String = CmbOrdPro.Text
-                        ' Enmienda: el nombre del proceso está en la columna 1 (Proceso); la 3 es la imagen de existencia.
                         Dim strComp As String = CStr(dgvComponente.Item(1, index).Value)
                         Dim cntEnt As Double = 0
                         Dim cntSal As Double = 0

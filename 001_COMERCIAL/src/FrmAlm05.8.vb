@@ -37,7 +37,6 @@ Partial Public Class FrmAlm05
 
             iclsFuncionesSDK.iniciaSDK()
 
-            ' Enmienda: bBanAuto 0, DgvSalidas tiene las columnas de detalle (codigo, almacen, cant), no las "Auto".
             lMov = iclsFuncionesSDK.documentoAltonivel(dFechas.ToString("MM/dd/yyyy"), sConcep, DgvSalidas, "PRODUCCION", 1, "(Ninguno)", "", 1, 0, 0, "", 0, 0, iIdMovto, 0, "", 0, 1, 0)
 
             iclsFuncionesSDK.terminaSDK()

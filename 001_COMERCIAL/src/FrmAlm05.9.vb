@@ -11,7 +11,6 @@ Partial Public Class FrmAlm05
             Dim fechamovs As Date = dtpfechaMov.Value
             tipoMovimiento = "Entrada" 'Pasamos el tipo de movimiento a una variable global
             CodConc = Trim(CodConc)
-            ' Enmienda: bBanAuto 1 aquí y en documentoAltonivel, DgvEntradas tiene las columnas "Auto" (CodigoAuto, CantAuto...).
             iclsFuncionesSDK.guardarTransaccion(fechamovs.ToString("dd/MM/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 0, 1, "", 0, 0, tipoMovimiento, "PT", 1, "")
             iIdOrden = iclsDevuelveDts.DevuelveValor("TOP 1 iddocto", "transacciodocto", "ORDER BY iddocto desc", "S").Trim()
 

@@ -1013,7 +1013,6 @@ Me.cant.Width = 70
 '
 Me.Column4S.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
 Me.Column4S.HeaderText = "Id Externo"
-' Enmienda: Column4, cobserv1, Costo y cobserv1Auto son los nombres que leen guardarTransaccion/documentoAltonivel (Mono distingue mayúsculas).
 Me.Column4S.Name = "Column4"
 Me.Column4S.ReadOnly = True
 '

@@ -37,7 +37,6 @@ Partial Public Class FrmAlm06
                 If sTipoSistema = "AdminPAQ" Then
                     dtsPlaneado = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) ordprod,ccodigop01,M5.cnombrep01,ident,idprodu01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "where BETWEEN(orden," & sFolioInicio & "," & sFolioFin & ") and idprodu01 in(" & sIdProducto & ") order by orden", 1).Tables(0)
                 Else
-                    ' Enmienda: planea_produccion también tiene ccodigoproducto: se califica con M5 (aquí y abajo en este archivo).
                     dtsPlaneado = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01", "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO", "where orden between " & sFolioInicio & " and " & sFolioFin & " and idprodu01 in(" & sIdProducto & ") order by orden", 0).Tables(0)
                 End If
             ElseIf rdbFecha.Checked Then

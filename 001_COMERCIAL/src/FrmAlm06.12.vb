@@ -42,7 +42,6 @@ Partial Public Class FrmAlm06
                                                    "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01",
                                                    "where BETWEEN(orden," & folio & "," & folio2 & ") and idprodu01 in(" & scodigoP & ") order by orden").Tables(0)
             Else
-                ' Enmienda: planea_produccion también tiene ccodigoproducto: se califica con M5 (aquí y abajo en este archivo).
                 TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                          "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                          "where orden between " & folio & " and " & folio2 & " and idprodu01 in(" & scodigoP & ") order by orden").Tables(1)

@@ -102,7 +102,6 @@ Partial Public Class FrmAlm06
         grbProrra.Controls.AddRange(New Control() {Panel12, dgvDistribucion, Panel2, dgvTotales, GroupBox1})
         UbicaCtl(grbProrra, "grbProrra", 5, 80, 1230, 450, "Prorrateo")
 
-        ' Enmienda: guardarTransaccion lee la celda "cobserv1" (Mono distingue mayúsculas).
         'DgvEntradas: renglones que se mandan a guardarTransaccion / documentoAltonivel (no se muestra)
         ArmaGrid(DgvEntradas, "DgvEntradas", 5, 535, 1230, 60, codigo, descrip, cant, Column4, Column5, Column6, Column18, almacen, Column23, ctipo, cseries, cReserv2, cObserv1)
         DgvEntradas.Visible = False

@@ -25,7 +25,6 @@ Partial Public Class FrmAlm06
                                                               "planea_produccion PP INNER JOIN mgw10005 M5 on PP.idprodu01=M5.cidprodu01",
                                                               "WHERE BETWEEN(orden," & foliini & "," & folifin & ") and  BETWEEN(seccion,3,6) group by CCODIGOP01,M5.CNOMBREP01,cidprodu01").Tables(0)
                 Else
-                    ' Enmienda: planea_produccion también tiene ccodigoproducto: se califica con M5 (aquí y abajo en este archivo).
                     cadMP = iclsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto",
                                                          "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                          "where orden between " & foliini & " and " & folifin & " and seccion between 3 and 6 and M5.CCONTROLEXISTENCIA in (1,9, 17,3,25) group by M5.CCODIGOPRODUCTO,CNOMBREPRODUCTO,cidproducto").Tables(0)

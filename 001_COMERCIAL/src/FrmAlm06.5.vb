@@ -80,7 +80,6 @@ Partial Public Class FrmAlm06
                                                                    "where BETWEEN(orden," & folInicio & "," & folFin & ") and idprodu01 in(" & allDocumentos & ")" _
                                                                    & " order by orden", 0).Tables(0)
                         Else
-                            ' Enmienda: planea_produccion también tiene ccodigoproducto: se califica con M5 (aquí y abajo en este archivo).
                             dtsDatos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                                    "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                                    "where orden between " & folInicio & " and " & folFin & " and idprodu01 in(" & allDocumentos & ")" _

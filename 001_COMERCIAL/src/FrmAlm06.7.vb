@@ -21,7 +21,6 @@ Partial Public Class FrmAlm06
                             uniMed = iclsDevuelveDts.DevuelveValor("", "", "", "S").Trim
                             'c ***************************************
                         Else
-                            ' Enmienda: planea_produccion también tiene ccodigoproducto (columna ambigua).
                             elfolio = iclsDevuelveDts.DevuelveValor("admProductos.CCODIGOPRODUCTO", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO" _
                                                                     , "where codigo=(select padre from planea_produccion PP where " _
                                                                     + "CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) " _

@@ -51,7 +51,6 @@ Partial Public Class FrmAlm07
             If sTipoSistema = "AdminPAQ" Then
                 dtsOrdProd = iclsDevuelveDts.DevuelveDts("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) ordprod,ccodigop01,M5.cnombrep01,ident,idprodu01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "where BETWEEN(orden," & sFolio1 & "," & sFolio2 & ") and idprodu01 in(" & LidProd & ") order by orden", 0).Tables(0)
             Else
-                ' Enmienda: planea_produccion también tiene ccodigoproducto: se califica con M5 (aquí y abajo en este archivo).
                 dtsOrdProd = iclsDevuelveDts.DevuelveDts("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01", "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO", "where orden between " & sFolio1 & " and " & sFolio2 & " and idprodu01 in(" & LidProd & ") order by orden", 0).Tables(0)
             End If
         ElseIf rdbFecha.Checked = True Then

@@ -48,7 +48,6 @@ Partial Public Class FrmAlm07
         Else
             ' UNION drops duplicate rows and style 103 reads dates as dd/mm/yyyy. The final select
             ' leaves out orden, so this table has no orden column, unlike the AdminPAQ one.
-            ' Enmienda: estatus 1, la ruta de DevuelveDTS que no antepone SELECT a una consulta WITH.
             dtOrdProd = iclsDevuelveDts.DevuelveDTS("with op as(
                                                     SELECT CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident, CONVERT(Date, d.cfecha, 103) as cfecha, pp.orden
                                                     From planea_produccion pp left join admDocumentos d on pp.orden = d.CFOLIO and isnull(pp.SERIEDOC, '') = isnull(d.CSERIEDOCUMENTO, '')

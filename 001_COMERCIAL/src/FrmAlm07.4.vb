@@ -196,7 +196,6 @@ Partial Public Class FrmAlm07
                     ' The warehouse always comes from the first row of dtAlm. The fifth column is
                     ' a zero formatted with the configured unit decimals. If dtAlm has no rows,
                     ' the exception stops the fill and is shown below.
-                    ' Enmienda: 2 no es un TriState (FormatNumber lo rechaza); el cero lleva su dígito inicial.
                     dgvMateriaPrima.Rows.Add(dtDatos(p)("CIDPRODUCTO").ToString().Trim,
                                          dtDatos(p)("CCODIGOPRODUCTO").ToString().Trim,
                                          dtDatos(p)("CNOMBREPRODUCTO").ToString().Trim,

@@ -23,7 +23,6 @@ Partial Public Class FrmAlm07
 
             dTotal = 0
             If dSuma = CDbl(dgvTotales.Item("entradaTotMP", y).Value) Then
-                ' Enmienda: el código del total está en codigoTotMp (codigoProMP es de dgvDistribucion).
                 Dim iFila As Integer = iObtenRen(dgvTotales.Item("codigoTotMp", y).Value)
                 If dSuma < CDbl(dgvTotales.Item("cantidadTotMP", y).Value) Then
                     dTotal = FormatNumber(CDbl(dgvTotales.Item("cantidadTotMP", y).Value) - dSuma, iDecimalesUnidades, True, TriState.UseDefault, TriState.UseDefault)
@@ -65,7 +64,6 @@ Partial Public Class FrmAlm07
             Dim dPorcentaje As Double = 0
             Dim sAlmacenProduccion As String = Nothing
             For j = 0 To dgvTotales.RowCount - 1
-                ' Enmienda: la columna se llama codigoTotMp (Mono distingue mayúsculas).
                 If dgvTotales.Item("codigoTotMp", j).Value.ToString.Trim <> dgvDistribucion.Item("codigoProMP", i).Value.ToString.Trim Then Continue For
                 ' Example: quantity 50 over entries of 200 gives 0.25, so an entry of 40 receives
                 ' 10. A zero entry total gives Infinity or NaN.

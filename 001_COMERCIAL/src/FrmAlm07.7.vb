@@ -25,7 +25,6 @@ Partial Public Class FrmAlm07
             ' Stops the whole save at the first row whose distributed quantity (column 3)
             ' exceeds the consumed quantity (column 8), before anything is written.
             For k = 0 To dgvDistribucion.RowCount - 1
-                ' Enmienda: consumido en entradaProMP y distribuido en cantidadProMP (la 8 es la unidad).
                 dTotal = dgvDistribucion.Item("entradaProMP", k).Value
                 dCantidadend = dgvDistribucion.Item("cantidadProMP", k).Value
                 cporcodig = dgvDistribucion.Item(2, k).Value

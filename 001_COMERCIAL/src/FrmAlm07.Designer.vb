@@ -1777,7 +1777,6 @@ Partial Class FrmAlm07
         ' 
         cCosto.HeaderText = "Costo"
         cCosto.MinimumWidth = 70
-        ' Enmienda: documentoAltonivel lee el costo de la celda "Costo" y guardarTransaccion "cobserv1".
         cCosto.Name = "Costo"
         cCosto.ReadOnly = True
         cCosto.Width = 85

@@ -229,8 +229,6 @@ Partial Public Class FrmAmp02
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 iTabla = ICLSDevuelveDts.DevuelveDTS("CCODIGOP01 as codigoc,M5.CNOMBREP01 as nombrec,ORDEN,FOLIO,CODIGO,PP.IDPRODU01,PP.IDPRODU01b,PP.seriedoc", "PLANEA_PRODUCCION PP INNER JOIN MGW10005 M5 ON M5.CIDPRODU01 = PP.IDPRODU01 ", "WHERE orden=" & CLng(aCadena01) & " AND folio='" & TextoSql(aCadena02.Trim) & "' and tipodoc='" & TextoSql(aCadena03) & "' and seriedoc='" & TextoSql(aCadena04) & "' AND sufijo>=1 AND seccion=1 ORDER BY CCODIGOP01", 1).Tables(0)
             Else
-                ' Enmienda: CCODIGOPRODUCTO con su tabla (M5), planea_produccion tiene una columna del mismo nombre; IDPRODU01B y SERIEDOC
-                ' escritos como se leen abajo (la rejilla de Mono busca columnas por nombre distinguiendo mayúsculas).
                 iTabla = ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO as codigoc,M5.CNOMBREPRODUCTO as nombrec,ORDEN,FOLIO,CODIGO,PP.IDPRODU01,PP.IDPRODU01B,PP.SERIEDOC", "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE orden=" & CLng(aCadena01) & " AND folio='" & TextoSql(aCadena02.Trim) & "' and tipodoc='" & TextoSql(aCadena03) & "' and seriedoc='" & TextoSql(aCadena04) & "' AND sufijo>=1 AND seccion=1 ORDER BY M5.CCODIGOPRODUCTO", 0).Tables(0)
             End If
             dgvComponentes.DataSource = iTabla

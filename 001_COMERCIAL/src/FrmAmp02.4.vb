@@ -21,7 +21,6 @@ Partial Public Class FrmAmp02
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtMezclas = Me.ICLSDevuelveDts.DevuelveDTS("CCODIGOP01 as codigoM,M5.CNOMBREP01 as nombreM,IDPRODU01,IDPRODU01B,CODIGO,IDENT,seccion", "PLANEA_PRODUCCION PP INNER JOIN MGW10005 M5 ON M5.CIDPRODU01 = PP.IDPRODU01 ", "WHERE orden=" & dgvComponentes.Item(dgvComponentes.Columns.Item("ORDEN").Index, intRowComponentes).Value & " AND folio='" & dgvComponentes.Item(dgvComponentes.Columns.Item("FOLIO").Index, intRowComponentes).Value & "' AND padre='" & dgvComponentes.Item(dgvComponentes.Columns.Item("CODIGO").Index, intRowComponentes).Value & "' AND seccion=4", 0).Tables.Item(0)
             Else
-                ' Enmienda: CCODIGOPRODUCTO con su tabla (M5), planea_produccion tiene una columna del mismo nombre.
                 dtMezclas = Me.ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO as codigoM,M5.CNOMBREPRODUCTO as nombreM,IDPRODU01,IDPRODU01B,CODIGO,IDENT,seccion", "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE orden=" & dgvComponentes.Item(dgvComponentes.Columns.Item("ORDEN").Index, intRowComponentes).Value & " AND folio='" & dgvComponentes.Item(dgvComponentes.Columns.Item("FOLIO").Index, intRowComponentes).Value & "' AND padre='" & dgvComponentes.Item(dgvComponentes.Columns.Item("CODIGO").Index, intRowComponentes).Value & "' AND seccion=4", 0).Tables.Item(0)
             End If
 
@@ -40,7 +39,7 @@ Partial Public Class FrmAmp02
                     dgvMP.Columns.Item("IDPRODU01B").Visible = False
                     dgvMP.Columns.Item("CODIGO").Visible = False
                     dgvMP.Columns.Item("IDENT").Visible = False
-                    dgvMP.Columns.Item("SECCION").Visible = False ' Enmienda: el nombre como llega (SECCION); la rejilla de Mono distingue mayúsculas.
+                    dgvMP.Columns.Item("SECCION").Visible = False
                     Me.ICLSLlenaControl.TrimDataGridView(dgvMP)
 
                     'Carga MPS
@@ -56,7 +55,7 @@ Partial Public Class FrmAmp02
                     dgvMezclas.Columns.Item("IDPRODU01B").Visible = False
                     dgvMezclas.Columns.Item("CODIGO").Visible = False
                     dgvMezclas.Columns.Item("IDENT").Visible = False
-                    dgvMezclas.Columns.Item("SECCION").Visible = False ' Enmienda: el nombre como llega (SECCION); la rejilla de Mono distingue mayúsculas.
+                    dgvMezclas.Columns.Item("SECCION").Visible = False
                     Me.ICLSLlenaControl.TrimDataGridView(dgvMezclas)
 
                     'Carga MP
@@ -88,7 +87,6 @@ Partial Public Class FrmAmp02
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dtMP = Me.ICLSDevuelveDts.DevuelveDTS("CCODIGOP01 as codigoM,M5.CNOMBREP01 as nombreM,IDPRODU01,IDPRODU01B,CODIGO,IDENT,seccion", "PLANEA_PRODUCCION PP INNER JOIN MGW10005 M5 ON M5.CIDPRODU01 = PP.IDPRODU01 ", "WHERE orden=" & orden & " AND folio='" & folio & "' AND padre='" & codigo & "' and seriedoc='" & seriedoc & "' AND (seccion=3 or seccion=6)", 0).Tables.Item(0)
                 Else
-                    ' Enmienda: CCODIGOPRODUCTO con su tabla (M5), planea_produccion tiene una columna del mismo nombre.
                     dtMP = Me.ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO as codigoM,M5.CNOMBREPRODUCTO as nombreM,IDPRODU01,IDPRODU01B,CODIGO,IDENT,seccion", "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE orden=" & orden & " AND folio='" & folio & "' AND padre='" & codigo & "' and seriedoc='" & seriedoc & "' AND (seccion=3 or seccion=6)", 0).Tables.Item(0)
                 End If
 
@@ -98,7 +96,6 @@ Partial Public Class FrmAmp02
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dtMP = Me.ICLSDevuelveDts.DevuelveDTS("CCODIGOP01 as codigoM,M5.CNOMBREP01 as nombreM,IDPRODU01,IDPRODU01B,CODIGO,IDENT,seccion", "PLANEA_PRODUCCION PP INNER JOIN MGW10005 M5 ON M5.CIDPRODU01 = PP.IDPRODU01 ", "WHERE orden=" & orden & " AND folio='" & folio & "' AND (padre='" & codM & "' OR padre='" & codigo & "') AND (seccion=3 or seccion=6)", 0).Tables.Item(0)
                 Else
-                    ' Enmienda: CCODIGOPRODUCTO con su tabla (M5), planea_produccion tiene una columna del mismo nombre.
                     dtMP = Me.ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO as codigoM,M5.CNOMBREPRODUCTO as nombreM,IDPRODU01,IDPRODU01B,CODIGO,IDENT,seccion", "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE orden=" & orden & " AND folio='" & folio & "' AND (padre='" & codM & "' OR padre='" & codigo & "') AND (seccion=3 or seccion=6)", 0).Tables.Item(0)
                 End If
             End If
@@ -108,7 +105,7 @@ Partial Public Class FrmAmp02
                 dgvMP.Columns.Item("IDPRODU01B").Visible = False
                 dgvMP.Columns.Item("CODIGO").Visible = False
                 dgvMP.Columns.Item("IDENT").Visible = False
-                dgvMP.Columns.Item("SECCION").Visible = False ' Enmienda: el nombre como llega (SECCION); la rejilla de Mono distingue mayúsculas.
+                dgvMP.Columns.Item("SECCION").Visible = False
                 Me.ICLSLlenaControl.TrimDataGridView(dgvMP)
 
                 'Cargar grid MPS

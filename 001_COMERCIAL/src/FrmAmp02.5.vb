@@ -54,7 +54,6 @@ Partial Public Class FrmAmp02
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 DSProd = ICLSDevuelveDts.DevuelveDTS("M5.*, PP.*", "PLANEA_PRODUCCION PP INNER JOIN MGW10005 M5 ON M5.CIDPRODU01 = PP.IDPRODU01 ", "ORDER BY CCODIGOP01")
             Else
-                ' Enmienda: CCODIGOPRODUCTO con su tabla (M5), planea_produccion tiene una columna del mismo nombre.
                 DSProd = ICLSDevuelveDts.DevuelveDTS("M5.*, PP.*", "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "ORDER BY M5.CCODIGOPRODUCTO")
             End If
 
@@ -82,7 +81,7 @@ Partial Public Class FrmAmp02
             ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Proceso terminado... Puede continuar", "100")
         ElseIf textoMSG = "2" Then
             LimpiarGrid(dgvMP)
-            CargarMP(0) ' Enmienda: "2" es la orden sin mezclas; CargarMP(2) leía la fila actual de dgvMezclas, que está vacía.
+            CargarMP(0)
             ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Proceso terminado... Puede continuar", 100)
         Else
             ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, textoMSG, "70")

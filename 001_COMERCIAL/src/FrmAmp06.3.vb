@@ -28,7 +28,6 @@ Partial Public Class FrmAmp06
                 ' and seccion from 3 to 6. The range compares orden joined with the second and
                 ' third characters of folio as an integer, against the typed bounds with the
                 ' prefix removed.
-                ' Enmienda: planea_produccion también tiene ccodigoproducto y cabreviatura: se califican.
                 dtConsolidado = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ordp,M05.CCODIGOPRODUCTO,CNOMBREPRODUCTO,UM.CABREVIATURA,cantidad - salida_act cant,serie,ident",
                                                             "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admUnidadesMedidaPeso UM on M05.CIDUNIDADBASE=UM.CIDUNIDAD ",
                                                             "where (cantidad - salida_act) > 0 and seccion>=3 and seccion<=6 and " &
@@ -80,7 +79,6 @@ Partial Public Class FrmAmp06
 
         ' Stock is the sum of movements up to today in the selected warehouse. Movements with
         ' cAfectaExistencia 1 add, 2 subtract, and any other value is ignored.
-        ' Enmienda: fecha yyyyMMdd (yyyy-dd-MM solo se lee así con un servidor en formato dmy).
         Dim dblExistencia As Double = iclsDevuelveDts.DevuelveValor("sum( case when cAfectaExistencia=1 then M10.cUnidades when cAfectaExistencia=2 then 0-M10.cUnidades else 0 end) existencias", "admMovimientos M10",
                     "where CIDPRODUCTO=(select CIDPRODUCTO from admProductos where CCODIGOPRODUCTO='" & Replace(sCodigo, "'", "''") &
                     "') and CFECHA<='" & dtFechaInventario.ToString("yyyyMMdd") &

@@ -52,8 +52,6 @@ Partial Public Class FrmCmp02
                     iIdentFin = CInt(ICLSdevuelveDTS.DevuelveValor("max(ident)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)) ELSE LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)) END = '" + CmbOrdProdIni.Text.Replace("'", "''") + "' and seccion<=2", "S"))
                 End If
             End If
-            ' Enmienda: el folio es la letra de la empresa y la partida ("A01", ClsIdentificadorEmpresa, FrmPln02) y las
-            ' consultas comparan la partida (caracteres 2-3 del folio): "9870A01->OP" da orden 9870 y partida 01.
             sordenIni = CmbOrdProdIni.Text.Substring(0, CmbOrdProdIni.Text.IndexOf("-") - 3)
             sfolioIni = CmbOrdProdIni.Text.Substring(CmbOrdProdIni.Text.IndexOf("-") - 2, 2)
             sOrdenFin = CmbOrdProdFin.Text.Substring(0, CmbOrdProdFin.Text.IndexOf("-") - 3)

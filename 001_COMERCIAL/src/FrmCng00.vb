@@ -218,7 +218,6 @@ Public Class FrmCng00
                 opciones = ""
                 ICLSConfiguraControl.obtenerOpciones(TreeView1, opciones, cad)
                 ' Zero means nothing is saved and the stored rows stay as they are.
-                ' Enmienda: obtenerOpciones marca band sólo cuando no hay opciones (band queda en 0 con opciones).
                 If cad = cFND_ObtenerOpciones002EnteroTrue Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Selecciona una de las opciones", 6)
                 Else

@@ -23,7 +23,7 @@ Partial Public Class FrmCos01
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dts = ICLSdevuelveDts.DevuelveDTS("ccodigop01,mgw10005.cnombrep01,Mgw10005.Cidprodu01,Cantidad,Salida_act,Cnombreu01,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN Mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01  INNER JOIN Mgw10026 ON planea_produccion.unidad=Mgw10026.Cidunidad", "WHERE alltrim(str(orden)) + allTRIM(folio) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='0'", 0).Tables(0)
             Else
-                dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01=M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='0'", 0).Tables(0) ' Enmienda: planea_produccion también tiene ccodigoproducto (se califica M5)
+                dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01=M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='0'", 0).Tables(0)
             End If
 
             ' Clearing here means each call rebuilds the whole tree for the selected order.
@@ -98,7 +98,7 @@ Partial Public Class FrmCos01
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dts = ICLSdevuelveDts.DevuelveDTS("ccodigop01,mgw10005.cnombrep01,Mgw10005.Cidprodu01,Cantidad,Salida_act,Cnombreu01,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN Mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01  INNER JOIN Mgw10026 ON planea_produccion.unidad=Mgw10026.Cidunidad", "WHERE alltrim(str(orden)) + allTRIM(folio) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0)
         Else
-            dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01 = M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0) ' Enmienda: igual que en obtenProducto
+            dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01 = M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0)
         End If
         Dim codigoP As String = Nothing
         Dim font = New System.Drawing.Font(dtvPlanea.DefaultCellStyle.Font, FontStyle.Bold)

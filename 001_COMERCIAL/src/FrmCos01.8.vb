@@ -203,7 +203,7 @@ Partial Public Class FrmCos01
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         dt = ICLSdevuelveDts.DevuelveDTS("allTRIM(STR(orden)) + allTRIM(folio) as lote,ffinal", "Planea_Produccion INNER JOIN Mgw10008 ON Planea_Produccion.orden =Mgw10008.cfolio", "WHERE padre='0' AND Cancel_vir=.F. and mgw10008.ciddocum02 =2 AND mgw10008.ccancelado =0 AND mgw10008.cunidade01 > 0 and (orden >= " & sOrdP & " AND orden <=" & sOrdP2 & " )", 3).Tables(0)
                     Else
-                        dt = ICLSdevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) as lote,ffinal", "Planea_Produccion INNER JOIN  admDocumentos M8 ON Planea_Produccion.orden =M8.cfolio", "WHERE padre='0' AND Cancel_vir=0 and M8.CIDDOCUMENTODE =2 AND M8.ccancelado =0 AND M8.CUNIDADESPENDIENTES > 0 and (orden >= " & sOrdP & " AND orden <=" & sOrdP2 & " )", 0).Tables(0) ' Enmienda: DevuelveDTS llena una sola tabla
+                        dt = ICLSdevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) as lote,ffinal", "Planea_Produccion INNER JOIN  admDocumentos M8 ON Planea_Produccion.orden =M8.cfolio", "WHERE padre='0' AND Cancel_vir=0 and M8.CIDDOCUMENTODE =2 AND M8.ccancelado =0 AND M8.CUNIDADESPENDIENTES > 0 and (orden >= " & sOrdP & " AND orden <=" & sOrdP2 & " )", 0).Tables(0)
                     End If
 
                     Dim oApp = New Excel.Application

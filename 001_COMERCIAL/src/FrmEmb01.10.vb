@@ -154,7 +154,6 @@ Partial Public Class FrmEmb01
 
     Private Sub tstLiberar_Click(sender As Object, e As EventArgs) Handles tstLiberar.Click
         Try
-            ' Enmienda: DevuelveBand da CByte(VERDADERO) (255), no 1: se pregunta por distinto de 0.
             If IClsDevuelveDts.DevuelveBand("folio", "Doc_embarque", "WHERE Folio = " & Val(txtFolio.Text)) <> 0 Then
                 If MsgBox("¿Deseas liberar el embarque? Una vez realizada esta operación no podrás hacer cambios a la hoja de embarques") Then
                     IClsManttoTablas.operacion("UPDATE doc_embarque SET estatus=1 WHERE Folio=" & Val(txtFolio.Text))

@@ -79,7 +79,6 @@ Partial Public Class FrmGen09
                     "DNL.idtblconce = 2 ", "", 1
                 ).Tables(0)
             Else
-                ' Enmienda: planeaseries también tiene orden, así que STR(orden) era ambiguo: va PP.orden.
                 dtseries = ICLSDevuelveDts.DevuelveDTS(
                     "PS.Ident,PS.Identpp,PS.seccion,M5.CCODIGOPRODUCTO AS codigo,M5.CNOMBREPRODUCTO AS nombre,M8.CRAZONSOCIAL AS cliente,DNL.FECHA AS fecha_manto,RTRIM(LTRIM(PS.padre)) AS padrePP,RTRIM(LTRIM(PS.codigo)) AS codigoPP, " &
                                 "FC.CFECHAEX01 AS fecha_cli,PP.CFECHAEX01 AS fecha_ent,DNL.turno AS turno_manto,CASE WHEN(SERIEDOC='' or SERIEDOC=NULL) THEN LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc+'_'+SERIEDOC)) END as orden_prod," &
@@ -219,7 +218,6 @@ Partial Public Class FrmGen09
 
             'Cargamos el control
             Dim bs As New BindingSource
-            ' Enmienda: una lista (la BindingSource de Mono no puede reiniciar la consulta LINQ).
             bs.DataSource = ordenes.ToList()
             cmbàrdenesProd.DataSource = bs
             Me.cmbàrdenesProd.SelectedValue = ""

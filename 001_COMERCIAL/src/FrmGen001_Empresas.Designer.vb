@@ -121,7 +121,6 @@ Partial Class FrmGen001_Empresas
         Me.Crutares01.Visible = False
         '
         'Panel1
-        ' Enmienda: Panel1, Panel2, Mensajes y Mensaje tenían ubicaciones fuera de la forma; se rehicieron.
         '
         Me.Panel1.Location = New System.Drawing.Point(680, 0)
         Me.Panel1.Name = "Panel1"

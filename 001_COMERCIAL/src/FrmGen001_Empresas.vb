@@ -33,7 +33,6 @@ Public Class FrmGen001_Empresas
 
     ' -----------------------------
     Dim dtsEnlaza As DataSet
-    ' Enmienda: sin New; Mono no construye un OleDbConnection y nada lo abre aquí.
     Dim ConexionOleDb As OleDbConnection
 
     Dim StrCadRuta As String

@@ -122,7 +122,6 @@ Public Class FrmGen002_Busquedas
     Private Sub CargarMiDataTable()
         clsMiControl.llenarGrid(ContieneDat, bsDatos)
         bsDatos.DataSource = dt
-        ' Enmienda: la rejilla de Mono no sigue el cambio de origen del BindingSource; se enlaza de nuevo.
         ContieneDat.DataSource = Nothing : clsMiControl.llenarGrid(ContieneDat, bsDatos)
 
         clsMiControl.TrimDataGridView(ContieneDat)
@@ -154,7 +153,6 @@ Public Class FrmGen002_Busquedas
 
             Dim sQuerys = (From catalog In dt
                            Where (UCase(catalog.Item("Codigo")) Like sBuscacadena Or UCase(catalog.Item("Descripcion")) Like sBuscacadena))
-            ' Enmienda: Mono no tiene AsDataView (PlatformNotSupportedException); se muestra una copia de las filas filtradas.
             ContieneDat.DataSource = If(sQuerys.Any(), sQuerys.CopyToDataTable(), dt.Clone())
 
         Catch ex As Exception

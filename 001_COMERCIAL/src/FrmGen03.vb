@@ -189,7 +189,6 @@ Public Class FrmGen03
                     dtAlmacen = ICLSdevuelveDts.DevuelveDTS("CIDALMACEN", "mgw10003", "WHERE ", 2).Tables(0)
                     sFiltro = "CIDALMACEN in("
                 Else
-                    ' Enmienda: ElaboraFiltro(0, …, "") devuelve "" (no "0"); sin filtro de almacenes se toman todos, no "where " vacío.
                     dtAlmacen = ICLSdevuelveDts.DevuelveDTS("CIDALMACEN", "admAlmacenes", If(sFiltro = "", "where CIDALMACEN > 0", "where " & sFiltro), 0).Tables(0)
                     sFiltro = "CIDALMACEN in("
                 End If

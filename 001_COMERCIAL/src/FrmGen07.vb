@@ -161,11 +161,9 @@ Public Class FrmGen07
           MsgBox("El nombre debe de ser obligatorio", , "LORLEREL i Producción")
           Exit Sub
         Else
-          ' Enmienda: se da de alta sólo si la clave no existe (estaba invertido: = True).
           If ICLSdevuelveDts.DevuelveBand("clave", "tbl00001tk", "WHERE Clave='" & Funciones_Globales.ValidarSQL(txtClave.Text) & "' and nombre='" & Funciones_Globales.ValidarSQL(txtNombre.Text) & "'") = False Then
             If txtNombre.Text <> "" Then
 
-              ' Enmienda: la forma ya no tiene opciones que sumar en Total (los permisos se dan en FrmCng00); era > 0.
               If Total >= 0 Then
                 Dim valsstr As String = Nothing
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then

@@ -30,7 +30,7 @@ Partial Class FrmGen08
         Me.DataGridViewTextBoxColumn22.Name = "DataGridViewTextBoxColumn22"
         Me.DataGridViewTextBoxColumn22.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewTextBoxColumn22.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataGridViewTextBoxColumn22.Width = 150 ' Enmienda: 120 es menor que MinimumWidth (150).
+        Me.DataGridViewTextBoxColumn22.Width = 150
         '
         'DataGridViewTextBoxColumn23
         '
@@ -60,7 +60,7 @@ Partial Class FrmGen08
         Me.DataGridViewTextBoxColumn25.Name = "DataGridViewTextBoxColumn25"
         Me.DataGridViewTextBoxColumn25.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewTextBoxColumn25.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataGridViewTextBoxColumn25.Width = 150 ' Enmienda: 120 es menor que MinimumWidth (150).
+        Me.DataGridViewTextBoxColumn25.Width = 150
         '
         'DataGridViewTextBoxColumn26
         '
@@ -180,7 +180,7 @@ Partial Class FrmGen08
         Me.DataGridViewTextBoxColumn28.ReadOnly = True
         Me.DataGridViewTextBoxColumn28.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewTextBoxColumn28.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataGridViewTextBoxColumn28.Width = 150 ' Enmienda: 130 es menor que MinimumWidth (150).
+        Me.DataGridViewTextBoxColumn28.Width = 150
         '
         'DataGridViewTextBoxColumn29
         '
@@ -325,7 +325,7 @@ Partial Class FrmGen08
         Me.DataGridViewTextBoxColumn32.ReadOnly = True
         Me.DataGridViewTextBoxColumn32.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewTextBoxColumn32.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataGridViewTextBoxColumn32.Width = 150 ' Enmienda: 130 es menor que MinimumWidth (150).
+        Me.DataGridViewTextBoxColumn32.Width = 150
         '
         'DataGridViewTextBoxColumn33
         '
@@ -470,7 +470,7 @@ Partial Class FrmGen08
         Me.DataGridViewTextBoxColumn38.ReadOnly = True
         Me.DataGridViewTextBoxColumn38.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewTextBoxColumn38.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataGridViewTextBoxColumn38.Width = 150 ' Enmienda: 130 es menor que MinimumWidth (150).
+        Me.DataGridViewTextBoxColumn38.Width = 150
         '
         'DataGridViewTextBoxColumn39
         '
@@ -615,7 +615,7 @@ Partial Class FrmGen08
         Me.DataGridViewTextBoxColumn42.ReadOnly = True
         Me.DataGridViewTextBoxColumn42.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewTextBoxColumn42.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataGridViewTextBoxColumn42.Width = 150 ' Enmienda: 130 es menor que MinimumWidth (150).
+        Me.DataGridViewTextBoxColumn42.Width = 150
         '
         'DataGridViewTextBoxColumn43
         '

@@ -799,7 +799,7 @@ Partial Class FrmGen08
         DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13"
         DataGridViewTextBoxColumn13.ReadOnly = True
         DataGridViewTextBoxColumn13.Visible = False
-        DataGridViewTextBoxColumn13.Width = 171 ' Enmienda: 147 es menor que MinimumWidth (171) y Mono lo rechaza; .NET lo lleva al mínimo.
+        DataGridViewTextBoxColumn13.Width = 171
         '
         ' DataGridViewTextBoxColumn14
         '

@@ -27,7 +27,6 @@ Partial Public Class FrmGen09
 
     Public Sub New()
         InitializeComponent()
-        ' Enmienda: el código usa cmbàrdenesProd (nombre mal codificado) y el diseño crea cmbÓrdenesProd.
         cmbàrdenesProd = cmbÓrdenesProd
     End Sub
 

@@ -200,7 +200,6 @@ Public Class FrmGen13
     ''' </summary>
     Private Sub AcomodaColumnas()
         Try
-            ' Enmienda: antes de elegir un producto la rejilla aún no tiene columnas.
             If dgvÓrdenesP.ColumnCount = 0 Then Exit Sub
             dgvÓrdenesP.Columns(0).HeaderText = "Codigo"
             dgvÓrdenesP.Columns(1).HeaderText = "Nombre"
@@ -260,7 +259,6 @@ Public Class FrmGen13
                                                           " WHERE  pp.padre='0' AND pp.orden=" & CLng(txtPedido.Text.Trim).ToString,
                                                           Calendario_Prod).Tables(0)
             Else
-                ' Enmienda: planea_produccion también tiene ccodigoproducto; el código se toma de admProductos (m5).
                 dtOrdenProd = ICLSDevuelveDts.DevuelveDTS(" idprodu01, LTRIM(m5.CCODIGOPRODUCTO)+ LTRIM(folio)  as producto ",
                                                           " admProductos m5 INNER JOIN planea_produccion pp ON m5.CIDPRODUCTO=pp.idprodu01 ",
                                                           " WHERE  pp.padre='0' AND pp.orden=" & CLng(txtPedido.Text.Trim).ToString,

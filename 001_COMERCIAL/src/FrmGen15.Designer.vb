@@ -40,7 +40,6 @@ Partial Class FrmGen15
         Me.Panel1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
-        ' Enmienda: ubicaciones y tamaños rehechos; los del diseñador estaban fuera de la forma (negativos o de miles de puntos).
         '
         'Panel1
         '

@@ -3,7 +3,6 @@ Public Class FrmGen15
     Public sEstatus As Byte
     Private des As New Security.Cryptography.TripleDESCryptoServiceProvider
     Private hashmd5 As New Security.Cryptography.MD5CryptoServiceProvider
-    ' Enmienda: la misma clave con la que RegistroAdminPaq.get_informacion_Produccion descifra la contraseña.
     Private myKey As String = "GartetraProd"
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -11,8 +10,6 @@ Public Class FrmGen15
             If txtIP.Text <> "" And cmbInstancia.Text <> "" And txtUsuario.Text <> "" And bde.Text <> "" Then
                 Dim strInstancia As String = Encriptar(bde.Text)
                 Dim Registro As Microsoft.Win32.RegistryKey
-                ' Enmienda: se guarda bajo la clave que lee RegistroAdminPaq.get_informacion_Produccion
-                ' (antes "GartetraProd V. 4.0.0\ConexioDB" / "Gartetra Tech\ConexioDB", que nadie lee).
                 Registro = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Sistemas Modelo\LORLEREL I PRODUCCION", True)
 
                 If Registro Is Nothing Then
@@ -44,7 +41,6 @@ Public Class FrmGen15
     Private Sub FrmGen15_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Servidores As System.Data.Sql.SqlDataSourceEnumerator = System.Data.Sql.SqlDataSourceEnumerator.Instance
         Dim table As DataTable
-        ' Enmienda: Mono no enumera servidores (NotImplementedException); la lista queda vacía y la instancia se escribe.
         Try
             table = Servidores.GetDataSources()
         Catch ex As NotImplementedException

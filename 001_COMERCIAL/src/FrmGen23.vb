@@ -89,7 +89,6 @@ Public Class FrmGen23
             rutad = Mid(rutadefault, 1, rutadefault.LastIndexOf("\"))
         Else
             If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                ' Enmienda: los usuarios (tbl00001tk) están en CompacWAdmin, como en FrmCng00, FrmCng01 y FrmGen07.
                 rutad = "CompacWAdmin"
             Else
                 rutad = OdbConnection.sBaseDatos

@@ -60,7 +60,6 @@ Public Class FrmGen28
         Else
             ' row_number over orden gives the same id_auto ordering as the renumbering loop above.
             ' Style 103 reads the text dates as dd/mm/yyyy.
-            ' Enmienda: DevuelveDTS antepone SELECT, que no va antes de WITH; la consulta op va como tabla derivada.
             dtOrdProd = iclsDevuelveDts.DevuelveDTS("row_number() OVER (ORDER BY orden) as id_auto, folio, ident, cfecha", "(
                                                     SELECT CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident, CONVERT(Date, d.cfecha, 103) as cfecha, pp.orden
                                                     From planea_produccion pp left join admDocumentos d on pp.orden = d.CFOLIO and isnull(pp.SERIEDOC, '') = isnull(d.CSERIEDOCUMENTO, '')

@@ -163,7 +163,6 @@ Public Class FrmIng02
         End If
     End Sub
     Private Sub DgvMaquinas_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DgvMaquinas.SelectionChanged
-        ' Enmienda: al volver a enlazar la rejilla hay selección sin renglón actual (CurrentRow Nothing).
         If DgvMaquinas.RowCount > 0 AndAlso DgvMaquinas.CurrentRow IsNot Nothing Then
             TxtClave.Text = DgvMaquinas.Item("Column1", DgvMaquinas.CurrentRow.Index).Value.ToString.Trim
             TxtNombre.Text = DgvMaquinas.Item("Column2", DgvMaquinas.CurrentRow.Index).Value.ToString.Trim

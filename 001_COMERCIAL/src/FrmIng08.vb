@@ -155,7 +155,6 @@ Public Class FrmIng08
                 If result = DialogResult.Yes Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 3)
                     datCargados = 3
-                    ' Enmienda: el orden de SelectedCells no es el mismo en todos los runtimes (bajo Mono la primera es el código): se lee la columna IDENT de la fila.
                     ICLSManttoTablas.operacion("" & _
                                                "DELETE FROM UNIDAD_CONVERSION " & _
                                                "WHERE IDENT=" & Trim(dgvConversiones.CurrentRow.Cells("IDENT").Value))

@@ -38,7 +38,6 @@ Public Class FrmIng15
 
         OdbConnection.CreaConnection(rutactual, OdbConnection.sTipoSistema)
         ICLSConfiguraControl.InicializaForm(Me, "Materia prima por estructura")
-        ' Enmienda: nada arrancaba el trabajador que carga los combos (su RunWorkerCompleted los enlaza).
         BackgroundWorker1.RunWorkerAsync()
     End Sub
     Private Sub tstSalir1_Click(sender As Object, e As EventArgs) Handles tstSalir1.Click
@@ -59,9 +58,7 @@ Public Class FrmIng15
                 ' ObtenerComponentes, cmbProduccion_KeyUp and the grid setup look columns up by
                 ' these aliases (IDPRODU01P, codPad, padre, cmb_productoP, seccion, ESTADO, molde,
                 ' maquina, finicial, ffinal). Renaming one here makes those lookups fail.
-                ' Enmienda: DevuelveDTS llena una sola tabla (índice 0) y, como en FoxPro (!= .T.), se excluyen las órdenes canceladas.
                 dttDatosProduccion = ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO AS codigo,M5.CNOMBREPRODUCTO AS nombre,PP.seccion,RTRIM(LTRIM(STR(PP.ORDEN)))+RTRIM(LTRIM(PP.FOLIO)) AS orden_prod,PP.IDPRODU01 as IDPRODU01P,PP.padre,PP.codigo AS codPad,PP.cancel_vir,RTRIM(LTRIM(M5.CCODIGOPRODUCTO))+'  |  '+RTRIM((M5.CNOMBREPRODUCTO)) AS cmb_productoP,Seg.ESTADO,PP.molde,PP.maquina,PP.finicial,PP.ffinal", "PLANEA_PRODUCCION PP LEFT JOIN SEGUIMIENTO Seg ON PP.ORDEN = Seg.CFOLIO INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE PP.cancel_vir != 1 ORDER BY M5.CCODIGOPRODUCTO", 1).Tables(0)
-                ' Enmienda: las columnas toman la grafía con que las busca la rejilla (la de Mono distingue mayúsculas).
                 For Each nombre As String In {"seccion", "cancel_vir", "ESTADO", "molde", "maquina", "finicial", "ffinal"} : dttDatosProduccion.Columns(nombre).ColumnName = nombre : Next
             End If
 
@@ -106,7 +103,6 @@ Public Class FrmIng15
             Dim dttDatosConsulta As DataTable
             ' Aliases must stay IDPRODU01P and cmb_productoP, the ValueMember and DisplayMember
             ' set on cmbProduccion in the designer.
-            ' Enmienda: índice 0 y sin canceladas, como arriba.
             dttDatosConsulta = ICLSDevuelveDts.DevuelveDTS("PP.IDPRODU01 as IDPRODU01P,RTRIM(LTRIM(M5.CCODIGOPRODUCTO))+'  |  '+RTRIM((M5.CNOMBREPRODUCTO)) AS cmb_productoP", "PLANEA_PRODUCCION PP LEFT JOIN SEGUIMIENTO Seg ON PP.ORDEN = Seg.CFOLIO INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE PP.cancel_vir != 1 and maquina='' ORDER BY M5.CCODIGOPRODUCTO", 1).Tables(0)
 
             cmbProdYComp.Items.Clear()

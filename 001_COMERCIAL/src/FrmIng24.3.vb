@@ -60,7 +60,6 @@ Partial Public Class FrmIng24
             ' product's base unit. Otherwise loading goes on without any lookup. The comparison
             ' converts sCadUnidadMolde to Double, so an empty value throws and is reported by the
             ' Catch.
-            ' Enmienda: el factor hace falta cuando las unidades difieren (como en FrmIng13); con "=" se buscaba la conversión de una unidad a sí misma.
             If CDbl(sCadUnidad) <> sCadUnidadMolde Then
                 Dim sCadenaFactor As String
 

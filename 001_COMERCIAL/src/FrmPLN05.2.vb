@@ -54,7 +54,6 @@ Partial Public Class FRMPLN05
                 ' dttComponentes is not reloaded here.
                 If isNewPedido Then
                     If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-                        ' Enmienda: camino SQL (admProductos; una finicial vacía es NULL o '' en planea_produccion).
                         dttComponentes = ClsFuncionesTK.ConsultaParametros("SELECT cidmovim01, padre, codigo, sufijo, orden, producto, folio, M5.CCODIGOPRODUCTO CodigoComponente, pp.Cnombrep01 DetalleComponente, Totalprod CantidadComponentes, proceso ProcesosComponentes, Idprodu01 " &
                                                          "FROM planea_produccion PP INNER JOIN admProductos M5 ON Idprodu01=CIDPRODUCTO " &
                                                          "WHERE (seccion=1 OR seccion=2) AND (" & documentosQuery & ") and movdestino=0 and ISNULL(finicial,'')='' order by orden, folio")
@@ -67,7 +66,6 @@ Partial Public Class FRMPLN05
 
                 ElseIf isEdited Then
                     If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-                        ' Enmienda: camino SQL, como arriba; el folio de la agrupación va como parámetro.
                         dttComponentes = ClsFuncionesTK.ConsultaParametros("SELECT cidmovim01, padre, codigo, sufijo, orden, producto, folio, M5.CCODIGOPRODUCTO CodigoComponente, pp.Cnombrep01 DetalleComponente, Totalprod CantidadComponentes, proceso ProcesosComponentes, Idprodu01 " &
                                                          "FROM planea_produccion PP INNER JOIN admProductos M5 ON Idprodu01=CIDPRODUCTO " &
                                                          "WHERE (seccion=1 OR seccion=2) AND (" & documentosQuery & ") and (movdestino=0 or movdestino=@p0) and ISNULL(finicial,'')='' order by orden, folio", Val(folioPedido))

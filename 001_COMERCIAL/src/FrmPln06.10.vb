@@ -237,7 +237,6 @@ Partial Public Class FrmPln06
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
 
         Try
-            ' Enmienda: el renglón vacío que agrega btnDivProd es el último (RowCount - 1).
             If DgvPedidos.Item(0, DgvPedidos.RowCount - 1).Value = "" Then
                 DgvPedidos.Rows.RemoveAt(DgvPedidos.Rows.Count - 1)
             End If
@@ -246,7 +245,6 @@ Partial Public Class FrmPln06
                 If i = 0 Then
                     ' The first split quantity replaces the quantity of the first grid row instead
                     ' of adding a new line.
-                    ' Enmienda: la cantidad de la partida está en la columna 1 de dgvDivPart (la 2 es Iident, vacía).
                     DgvPedidos.Item(Ccantidad.Index, i).Value = dgvDivPart.Item(1, i).Value
                     totalProd()
                 Else

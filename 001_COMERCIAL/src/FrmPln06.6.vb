@@ -18,7 +18,6 @@ Partial Public Class FrmPln06
 
             ' The lookup reads the first row before the row count is checked, so a code with no
             ' catalog match throws here and ends in the Catch, which clears the code cell.
-            ' Enmienda: el id del producto es la columna 4 de dts (la 0 es el código).
             sSoloPad = iClsDevuelveDts.DevuelveValor("codigo", "estruc_producto", "WHERE idprodu01=" & dts(0)(4).ToString.Trim & " AND padre='0'", "S")
             ' The text "NULL" is taken as meaning no top-level structure row (padre='0') exists,
             ' and the row's code is cleared before any other cell is filled.

@@ -130,7 +130,6 @@ Partial Public Class FrmPln06
                 ' A single row whose concept is "0" counts as an empty placeholder, so there is
                 ' nothing to save.
                 If DgvPedidos.RowCount = 1 Then
-                    ' Enmienda: la columna del código es Ccodigo (ccodconceptoD01 no existe en DgvPedidos).
                     If DgvPedidos.Item("Ccodigo", 0).Value & "" = "" Then
                         ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No existe movimientos para guardar!!!", 0)
                         picMensajes.Focus()
@@ -140,7 +139,6 @@ Partial Public Class FrmPln06
                 ' Every row needs a real warehouse. The first "(Ninguno)" stops the save before
                 ' guardar runs.
                 For i As Integer = 0 To DgvPedidos.RowCount - 1
-                    ' Enmienda: la columna del almacén es Calmacen (cCodigoAlmacen no existe en DgvPedidos).
                     If DgvPedidos.Item("Calmacen", i).Value = "(Ninguno)" Then
                         MessageBox.Show("No se puede guardar la orden de producción, seleccione almacén")
                         Exit Sub

@@ -21,7 +21,6 @@ Partial Public Class FrmPln06
     ''' The fields from here down are Private but shared by every part of this partial class, so any
     ''' part can read or change them.
     ''' </summary>
-    ' Enmienda: los ayudantes y las listas se crean con la forma (nadie más los asigna; sin New, Load y Nuevo fallan).
     Private IClsConfiguraControl As New CLSConfiguraControl
     Private ICLSLlenaControl As New CLSLlenaControl
     Private iClsDevuelveDts As New CLSdevuelveDts

@@ -275,7 +275,6 @@ Public Class FrmRh01
                     End If
                 End If
             End If
-            ' Enmienda: limpiaDatos consulta la base (FechaServer) por la conexión que usa la recarga en segundo plano; tras guardar ya corrió antes de la recarga.
             If Not Me.BackgroundWorker1.IsBusy Then limpiaDatos()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

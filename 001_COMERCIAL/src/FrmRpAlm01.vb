@@ -24,7 +24,6 @@ Public Class FrmRpAlm01
             Next
             If ids.Count = 0 Then ids.Add("0")
             If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-                ' Enmienda: en el servidor SQL el catálogo y los máximos y mínimos son admProductos, admMaximosMinimos y admAlmacenes.
                 dgvProductos.DataSource = iclsDevuelveDts.DevuelveDTS(" M5.CCODIGOPRODUCTO AS CODIGO, M5.CNOMBREPRODUCTO AS NOMBRE, M3.CNOMBREALMACEN AS ALMACEN, M16.CEXISTENCIAMINBASE AS MINIMO, M16.CEXISTENCIAMAXBASE AS MAXIMO ", " admProductos M5 INNER JOIN admMaximosMinimos M16 ON M5.CIDPRODUCTO=M16.CIDPRODUCTO INNER JOIN admAlmacenes M3 ON M3.CIDALMACEN=M16.CIDALMACEN ", "WHERE M5.CIDPRODUCTO IN (" & String.Join(",", ids) & ")", 0).Tables(0)
             Else
                 dgvProductos.DataSource = iclsDevuelveDts.DevuelveDTS(" M5.CCODIGOP01 AS CODIGO, M5.CNOMBREP01 AS NOMBRE, M3.CNOMBREA01 AS ALMACEN, M16.CEXISTEN01 AS MINIMO, M16.CEXISTEN02 AS MAXIMO ", " MGW10005 M5 INNER JOIN  MGW10016 M16  ON M5.CIDPRODU01=M16.CIDPRODU01 INNER JOIN MGW10003 M3 ON M3.CIDALMACEN=M16.CIDALMACEN ", "WHERE M5.CIDPRODU01 IN (" & String.Join(",", ids) & ")", 0).Tables(0)

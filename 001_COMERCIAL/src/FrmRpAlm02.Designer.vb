@@ -120,7 +120,7 @@ Partial Class FrmRpAlm02
         '
         'Timer1
         '
-        Me.Timer1.Interval = 1000 ' Enmienda: cada segundo, para que Timer1_Tick vea el segundo 0 de cada minuto
+        Me.Timer1.Interval = 1000
         '
         'BackgroundWorker1
         '

@@ -53,7 +53,6 @@ Public Class FrmRpAlm02
 
             rutactual = FrmPrincipal.PRutaEmpresa
             ' This keeps the text before the last backslash, so "C:\Emp\Datos" gives "C:\Emp".
-            ' Enmienda: en el servidor SQL la empresa no es una ruta (sin diagonal Mid fallaba y el timer no arrancaba), como en FrmVts03
             rutatemp = If(sTipoSistema <> "AdminPAQ", "CompacWAdmin", Mid(rutactual, 1, rutactual.LastIndexOf("\")))
             CreaConnection(rutactual, sTipoSistema)
             ' A stored 0 leaves the control at 0, which turns off the timed checks.
@@ -72,7 +71,6 @@ Public Class FrmRpAlm02
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try
             If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-                ' Enmienda: en el servidor SQL los máximos y mínimos están en admMaximosMinimos (MGW10016 no existe); los alias son los nombres FoxPro que lee el resto.
                 AProd = IDDTS.DevuelveDTS(" M5.CIDPRODUCTO AS CIDPRODU01, M5.CCODIGOPRODUCTO AS CODIGO, M5.CNOMBREPRODUCTO AS NOMBRE, M16.CEXISTENCIAMINBASE AS CEXISTEN01, M16.CEXISTENCIAMAXBASE AS CEXISTEN02, M16.CIDALMACEN, M3.CCODIGOALMACEN AS CCODIGOA01, M3.CNOMBREALMACEN AS CNOMBREA01 ", " admProductos M5 INNER JOIN admMaximosMinimos M16 ON M5.CIDPRODUCTO=M16.CIDPRODUCTO INNER JOIN admAlmacenes M3 ON M3.CIDALMACEN=M16.CIDALMACEN ", "", 0).Tables(0)
             Else
                 AProd = IDDTS.DevuelveDTS(" M5.CIDPRODU01, M5.CCODIGOP01 AS CODIGO, M5.CNOMBREP01 AS NOMBRE, M16.CEXISTEN01, M16.CEXISTEN02, M16.CIDALMACEN, M3.CCODIGOA01, M3.CNOMBREA01 ", " MGW10005 M5 INNER JOIN  MGW10016 M16  ON M5.CIDPRODU01=M16.CIDPRODU01 INNER JOIN MGW10003 M3 ON M3.CIDALMACEN=M16.CIDALMACEN ", "", 0).Tables(0)

@@ -147,7 +147,6 @@ Public Class FrmRpCos02
                 ' Column order sets dts items 0 to 15. Item 8 is the unit apportionment, 9 the
                 ' row's apportioned amount, 10 and 11 the totals before and after. Example:
                 ' quantity 10, old cost 5.00, new cost 5.50 gives 0.50, 5.00, 50.00 and 55.00.
-                ' Enmienda: DevuelveDTS llena una sola tabla (Tables(0)); Tables(2) no existe.
                 dts = ICLSdevuelveDts.DevuelveDTS("PR.folio,(case when (select CNOMBREPRODUCTO from admProductos where CIDPRODUCTO=idprod and CTIPOPRODUCTO=3) is NULL then  (select nomgtoext from  tblgextras where idgtoext= idprod and tipogasto='NOR') else (select CNOMBREPRODUCTO from admProductos where CIDPRODUCTO=idprod and CTIPOPRODUCTO=3) end ),PR.ordprod,codigo,descrip ,PR.cantidad,PR.costoant,PR.costonue,PR.costonue-PR.costoant,PR.cantidad*(PR.costonue-PR.costoant),PR.cantidad*PR.costoant,PR.cantidad*PR.costonue,PR.tipo,PR.usuario,PR.fecha,PR.hora", "transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto inner join tblprorrateoop PR on TD.folio=PR.folio", condicion & " and concep='CT'", 7).Tables(0)
                 dgv1.Rows.Clear()
                 ' An empty result makes dts(0) throw here; the Catch below shows the message and

@@ -465,7 +465,6 @@ Public Class FrmRpEst02
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 Tabla = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(ORDEN)))+RTRIM(LTRIM(PP.FOLIO)+'->'+Tipodoc),RTRIM(LTRIM(STR(ORDEN)))+RTRIM(LTRIM(PP.FOLIO)+'->'+Tipodoc+'_'+seriedoc)) as folio,tDoc.fecha as fechaOrden,DOc1.CFECHA as FechaPedido,CCODIGOP01,M05.CNOMBREP01,cantidad,ent_prod,bcierrecos,bActiva,bEstatus,tipodoc", "planea_produccion PP inner join mgw10005 M05 on PP.idprodu01=M05.CIDPRODU01 LEFT JOIN transacciomovi tMov1 ON PP.cidmovim01=tMov1.idmovi LEFT join transacciodocto tDoc on tDoc.iddocto=tMov1.iddocto LEFT JOIN MGW10010 Mov1 ON PP.cidmovim01=Mov1.CIDMOVIM01 LEFT JOIN MGW10008 DOc1 on DOc1.CIDDOCUM01=Mov1.CIDDOCUM01", sCond, 0).Tables(0)
             Else
-                ' Enmienda: CCODIGOPRODUCTO y CNOMBREPRODUCTO con su tabla (M05), planea_produccion tiene columnas del mismo nombre.
                 Tabla = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,
                                                             (select fecha from transacciodocto tDoc inner join transacciomovi tMov1 on tDoc.iddocto=tMov1.iddocto where tMov1.idmovi=planea_produccion.cidmovim01 and tipodoc='OP') as fechaOrden,
                                                             (select convert(date,DOc1.CFECHA,103) from admDocumentos DOc1 inner join admMovimientos Mov1 on DOc1.CIDDOCUMENTO=Mov1.CIDDOCUMENTO where Mov1.CIDMOVIMIENTO=planea_produccion.cidmovim01 and tipodoc='P') as FechaPedido,
@@ -484,7 +483,6 @@ Public Class FrmRpEst02
                 Else
                     fechaPedido = CDate(Tabla(x)(2))
                 End If
-                ' Enmienda: una columna de fecha (convert(date,...)) no guarda el 0; sin fecha se queda nula.
                 If Tabla(x)(2) Is System.DBNull.Value And Tabla.Columns(2).DataType IsNot GetType(Date) Then
                     Tabla(x)(2) = 0
                 End If

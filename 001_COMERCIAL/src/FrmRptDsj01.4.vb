@@ -80,7 +80,7 @@ Partial Public Class FrmRptDsj01
         Try
             Dim iR, iC As Integer
             Dim Folio As Double
-            Dim filas As Integer = 3 ' Enmienda: las filas de Excel empiezan en 1 (1 y 2 son fecha y título); 0 hacía fallar Cells(0, c).
+            Dim filas As Integer = 3
 
             'agrega pestaña de renglones
             Hoja = libro.Worksheets.Add

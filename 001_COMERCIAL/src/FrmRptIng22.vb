@@ -15,7 +15,7 @@ Partial Public Class FrmRptIng22
     ''' These helper objects are not created here. Each stays Nothing until assigned, and any call
     ''' through one before then raises a NullReferenceException.
     ''' </summary>
-    Private ICLSConfiguraControl As New CLSConfiguraControl ' Enmienda: sin New quedaban en Nothing y Load fallaba (FrmRptIng24 las crea igual).
+    Private ICLSConfiguraControl As New CLSConfiguraControl
     Private iCLSdevuelveDts As New CLSdevuelveDts
     Private iclsFuncionesTK As New ClsFuncionesTK
     Private iCLSLlenaControl As New CLSLlenaControl

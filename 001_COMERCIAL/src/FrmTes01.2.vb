@@ -20,7 +20,6 @@ Partial Public Class FrmTes01
             Dim dtDatos As DataTable
             ' Totals are reset first so an order with no joined rows still shows zeros.
             ' TxtTotal.Text is read back as a number for the balance below.
-            ' Enmienda: FormatNumber toma TriState (Verdadero = -1); el 1 que se le daba lo rechaza ("Procedure call or argument is not valid")
             TxtNeto.Text = "0.0"
             TxtImpuesto.Text = "0.0"
             TxtTotal.Text = "0.0"
@@ -98,11 +97,9 @@ Partial Public Class FrmTes01
                 DgvPedidos.Rows(IntConPartidas).Cells(2).Value = Trim(Ped.producto("Cnombrep01").ToString())
                 DgvPedidos.Rows(IntConPartidas).Cells(3).Value = FormatNumber(Ped.pedido("Cunidades").ToString(), decCantidad, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(4).Value = FormatNumber(Ped.pedido("Cprecio").ToString(), decPrecio, TriState.True, 0, 0)
-                ' Enmienda: ninguna rama selecciona "Cpreciou1"; el neto de la partida es el segundo CNETO (M10), que el llenado nombra CNETO1
                 DgvPedidos.Rows(IntConPartidas).Cells(5).Value = FormatNumber(Ped.pedido("CNETO1").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(6).Value = FormatNumber(Ped.pedido("ctotal").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(7).Value = Ped.pedido("Cretenci01").ToString()
-                ' Enmienda: ninguna rama selecciona "CEXISTENCIA" y la línea siguiente escribe la misma celda
                 'DgvPedidos.Rows(IntConPartidas).Cells(8).Value = FormatNumber(Ped.pedido("CEXISTENCIA").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(8).Value = Trim(Ped.pedido("Cimporte01").ToString())
                 DgvPedidos.Rows(IntConPartidas).Cells(9).Value = Mid(Ped.pedido("Cfechaex01").ToString(), 1, 10)
@@ -188,7 +185,6 @@ Partial Public Class FrmTes01
             End If
 
             'SALDO A FAVOR
-            ' Enmienda: el 2 no es un TriState (Predeterminado = -2) y FormatCurrency lo rechaza
             Label16.Text = FormatCurrency(LiCreClie, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
             Label17.Text = FormatCurrency(saldoCliFin, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 

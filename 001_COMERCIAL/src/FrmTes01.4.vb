@@ -4,7 +4,6 @@ Imports ObviLio
 Partial Public Class FrmTes01
     Inherits System.Windows.Forms.Form
 
-    ' Enmienda: los llamadores dan el estado por su clave (tblconceptostk, ctipodoc=10), no por su Ident
     Private Sub seguimientos(estado As String, observ As String, partida As Int32)
         Dim idEdo As Integer = If(IsNumeric(estado), CInt(estado), CInt(ClsFuncionesTK.ConsultaParametros("SELECT Ident FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", estado.Trim).Rows(0)(0)))
         Dim depto As String

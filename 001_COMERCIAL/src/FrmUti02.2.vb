@@ -10,7 +10,7 @@ Partial Public Class FrmUti02
     ''' <summary>
     ''' The connection is created here but not opened.
     ''' </summary>
-    Private ODBConnectionAdm As OleDb.OleDbConnection ' Enmienda: se crea en CreaConnection(…, "AdminPAQ"); Mono no puede construir un OleDbConnection fuera de la ruta FoxPro.
+    Private ODBConnectionAdm As OleDb.OleDbConnection
     ''' <summary>
     ''' Holds 300 entries (indices 0 to 299).
     ''' </summary>

@@ -514,7 +514,6 @@ Partial Class FrmUti03
         Me.Panel25.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel25.Controls.Add(Me.Label33)
         Me.Panel25.Controls.Add(Me.ToolStrip3)
-        ' Enmienda: la barra de título medía 500915 px y quedaba fuera de la forma; GDI+ no la puede pintar
         Me.Panel25.Location = New System.Drawing.Point(0, 0)
         Me.Panel25.Name = "Panel25"
         Me.Panel25.Size = New System.Drawing.Size(819, 24)

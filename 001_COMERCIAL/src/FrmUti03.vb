@@ -63,7 +63,6 @@ Public Class FrmUti03
                 dttProductos = ICLSDevuelveDts.DevuelveDTS("M5.CIDPRODU01, M5.Ccodigop01, M5.Cnombrep01, M5.Cimporte02, M5.CIDUNIDA01", "MGW10005 M5", " Where CSTATUSP01=1", 0).Tables(0)
                 dttMgw26 = ICLSDevuelveDts.DevuelveDTS("CIDUNIDAD, Cabrevia01", "MGW10026", "", 0).Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                ' Enmienda: la fecha límite va como texto 'yyyyMMdd' (sin comillas, 2025/06/09 era una división entera)
                 dttPedidos = ICLSDevuelveDts.DevuelveDTS("M8.CFOLIO,M8.CRAZONSOCIAL as CRAZONSO01,M8.CTEXTOEXTRA1 as CTEXTOEX01,M8.CTOTALUNIDADES as CUNIDADE01,M10.CIDMOVIMIENTO as CIDMOVIM01,M10.CUNIDADESPENDIENTES as CUNIDADE03, M10.CFECHAEXTRA as CFECHAEX01, M10.CIDPRODUCTO as CIDPRODU01, M2.CCODIGOCLIENTE as CCODIGOC01 , M10.CIMPORTEEXTRA1 AS EXPLOSION, M8.CIDDOCUMENTO as CIDDOCUM01 , M10.COBSERVAMOV as COBSERVA01,cseriedocumento cseriedo01,partida,M8.CFOLIO orden",
                                                          " admClientes M2 RIGHT JOIN admDocumentos M8 ON M2.CIDCLIENTEPROVEEDOR=M8.CIDCLIENTEPROVEEDOR LEFT JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO inner join SEGUIMIENTO on (M8.CFOLIO=SEGUIMIENTO.cfolio and M8.cseriedocumento=SEGUIMIENTO.serie)",
                                                          " WHERE M10.CIMPORTEEXTRA1=1 and (M10.CFECHAEXTRA>='" & FECHA_LIMITE.ToString("yyyyMMdd") & "' OR M8.CIDCLIENTEPROVEEDOR!=" & iNumClie & ") AND (M8.CTOTALUNIDADES>.001 OR M8.CIMPORTEEXTRA2=1) AND M8.CIDCONCEPTODOCUMENTO=" & sIdConcep & " AND M8.CCANCELADO=0 AND (" & sEstatusI & " and explo=0) and tipodoc='P' and M10.CNUMEROMOVIMIENTO=seguimiento.PARTIDA  ORDER BY M8.CFOLIO,CNUMEROMOVIMIENTO ASC",
@@ -190,7 +189,6 @@ Public Class FrmUti03
             cmbFolioFinal.DataSource = dtConsolidada
 
             For y = 0 To dtConsolidada.Rows.Count - 1
-                ' Enmienda: dgvFuente tiene 4 columnas; los 3 valores de más los ignora .NET pero Mono los rechaza
                 dgvFuente.Rows.Add(dtConsolidada(y).Item(0).ToString.Trim, dtConsolidada(y).Item(1).ToString.Trim, dtConsolidada(y).Item(2).ToString.Trim, dtConsolidada(y).Item(3).ToString.Trim)
             Next
         Catch ex As Exception

@@ -111,8 +111,6 @@ Partial Public Class FrmVts01
 
     Private Sub LlenarTablas()
         If sTipoSistema <> "AdminPAQ" Then
-            ' Enmienda: en el servidor SQL Mgw10008/MGW10010/mgw10005 son admDocumentos/admMovimientos/admProductos;
-            ' los alias son los nombres FoxPro que lee el resto (como en FrmTes01).
             campo = "M8.cfolio,M8.Cfecha,M8.CIDCLIENTEPROVEEDOR as cidclien01,M8.CRAZONSOCIAL as crazonso01,M8.crfc,M8.CFECHAVENCIMIENTO as cfechave01,M8.cneto," & _
                     "M8.CIMPUESTO1,M8.CTOTAL,M8.CTEXTOEXTRA1 as CTEXTOEX01,M8.ccancelado,M8.CUNIDADESPENDIENTES as cunidade01,M10.CIDPRODUCTO as CIDPRODU01,M10.CUNIDADES," & _
                     "M10.CPRECIO,M10.CNETO,M10.CIMPUESTO1,M10.CRETENCION1 as CRETENCI01,M10.CTOTAL,M10.CIMPORTEEXTRA1 as CIMPORTE01,M10.CFECHAEXTRA as CFECHAEX01," & _

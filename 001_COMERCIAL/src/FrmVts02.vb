@@ -67,7 +67,6 @@ Public Class FrmVts02
             ' The SelectedCells indices are positional and are also used in
             ' BackgroundWorker2_DoWork and in the confirmation prompt. Adding, removing or
             ' reordering grid columns changes which value each index reads.
-            ' Enmienda: las celdas se leen por nombre; el orden de SelectedCells (al revés en .NET, al derecho en Mono) no es el de las columnas
             Dim p_folio As Integer = CType(dgvCerrarPedido.CurrentRow.Cells("cfolio").Value, Integer)
             Dim p_tipodoc As String = dgvCerrarPedido.CurrentRow.Cells("tipodoc").Value.ToString
             Dim p_serie As String = dgvCerrarPedido.CurrentRow.Cells("serie").Value.ToString

@@ -5,7 +5,6 @@ Partial Public Class FrmVts03
         rutactual = FrmPrincipal.PRutaEmpresa
         ' Keeps the text before the last backslash: "C:\Data\Co1" gives "C:\Data". The path needs
         ' at least one backslash, because a length of -1 makes Mid throw.
-        ' Enmienda: en el servidor SQL las claves de los usuarios (tbl00001tk) están en CompacWAdmin, como en FrmTes01
         rutatemp = If(sTipoSistema <> "AdminPAQ", "CompacWAdmin", Mid(rutactual, 1, rutactual.LastIndexOf("\")))
         Call CreaConnection(rutactual, sTipoSistema)
 
@@ -16,7 +15,7 @@ Partial Public Class FrmVts03
         ' configured precision.
         If sTipoSistema = "AdminPAQ" Then
             decim = CInt(ICLSDevuelveDts.DevuelveValor(" cdecimal02 ", " mgw10000 ", "", "S"))
-        Else ' Enmienda: en el servidor SQL los decimales del precio están en admParametros
+        Else
             decim = CInt(ICLSDevuelveDts.DevuelveValor("CDECIMALESPRECIOVENTA", "admParametros", "", "S"))
         End If
 
@@ -97,7 +96,7 @@ Partial Public Class FrmVts03
                               CCODIGOC01_x = c.Field(Of Object)("CCODIGOC01") Into g = Group
 
             bsPedidos = New BindingSource
-            bsPedidos.DataSource = (From c In dttConsulta Select folioP = c.folio, nombreP = c.nombre, CUNIDADE01 = c.CUNIDADE01_x, CTEXTOEX01 = c.CTEXTOEX01_x, CIDCLIEN01 = c.CIDCLIEN01_x, CIDDOCUM01 = c.CIDDOCUM01_x, CFECHA = c.CFECHA_x, COBSERVA01 = c.COBSERVA01_x, CCODIGOC01 = c.CCODIGOC01_x).ToList() ' Enmienda: lista (la BindingSource de Mono reinicia el enumerador y LINQ no lo permite)
+            bsPedidos.DataSource = (From c In dttConsulta Select folioP = c.folio, nombreP = c.nombre, CUNIDADE01 = c.CUNIDADE01_x, CTEXTOEX01 = c.CTEXTOEX01_x, CIDCLIEN01 = c.CIDCLIEN01_x, CIDDOCUM01 = c.CIDDOCUM01_x, CFECHA = c.CFECHA_x, COBSERVA01 = c.COBSERVA01_x, CCODIGOC01 = c.CCODIGOC01_x).ToList()
 
             dgvPedidos.DataSource = bsPedidos
 
@@ -153,7 +152,7 @@ Partial Public Class FrmVts03
 
 
             bsDetalles = New BindingSource
-            bsDetalles.DataSource = dttConsulta.ToList() ' Enmienda: lista, como la de pedidos
+            bsDetalles.DataSource = dttConsulta.ToList()
             dgvDetallesP.DataSource = bsDetalles
 
             If dgvDetallesP.Rows.Count > 0 Then

@@ -82,8 +82,6 @@ Partial Public Class FrmVts03
                                 Trim(dgvDetallesP.Item(dgvDetallesP.Columns("porcentaje").Index, i).Value), Trim(dgvDetallesP.Item(dgvDetallesP.Columns("unidadmedida").Index, i).Value))
 
             If pnlMensaje = 0 Then
-                ' Enmienda: arranca cuando la forma termina de llenar las rejillas (CargarDetalles sigue leyendo
-                ' de la misma conexión al ligar la rejilla) y no si ya corre
                 BeginInvoke(New MethodInvoker(Sub() If Not BackgroundWorker3.IsBusy Then BackgroundWorker3.RunWorkerAsync()))
             Else
                 ICLSLlenaControl.BloqueaControl(Me, 0)

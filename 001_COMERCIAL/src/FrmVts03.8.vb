@@ -30,7 +30,7 @@ Partial Public Class FrmVts03
 
                 If bCambiaPedido1 Or bCambiaPedido2 Then
 
-                    If sTipoSistema <> "AdminPAQ" Then ' Enmienda: mgw10008 es admDocumentos en el servidor SQL, con parámetros
+                    If sTipoSistema <> "AdminPAQ" Then
                         ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CTEXTOEXTRA1 = @p0, COBSERVACIONES = @p1 WHERE CIDDOCUMENTO = @p2", txtPPCliente.Text, txtPObserva.Text, CDec(strCPRODUC15))
                     Else
                         ICLSManttoTablas.operacion("UPDATE MGW10008 SET CTEXTOEX01 = '" & txtPPCliente.Text & "', COBSERVA01 = '" & txtPObserva.Text & "' " &
@@ -64,7 +64,7 @@ Partial Public Class FrmVts03
 
                 bCambiaDetalleO = txtDObserva.Text <> Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("OBSERVAPARTIDA").Index, intIndexPartida).Value))
                 If bCambiaDetalleO Then
-                    If sTipoSistema <> "AdminPAQ" Then ' Enmienda: mgw10010 es admMovimientos en el servidor SQL, con parámetros
+                    If sTipoSistema <> "AdminPAQ" Then
                         ClsFuncionesTK.ConsultaParametros("UPDATE admMovimientos SET COBSERVAMOV = @p0 WHERE CIDMOVIMIENTO = @p1", txtDObserva.Text, CDec(idMovimG))
                     Else
                         ICLSManttoTablas.operacion("UPDATE MGW10010 SET COBSERVA01 = '" & txtDObserva.Text & "' " &
@@ -93,7 +93,7 @@ Partial Public Class FrmVts03
 
                             Select Case s
                                 Case 0
-                                    If sTipoSistema <> "AdminPAQ" Then ' Enmienda: con parámetros en el servidor SQL (las fechas {^…} son de FoxPro)
+                                    If sTipoSistema <> "AdminPAQ" Then
                                         ClsFuncionesTK.ConsultaParametros("UPDATE FECHA_CLIENTE SET CFECHAEX01 = @p0, NUMMOVFC = @p1 WHERE CIDMOVIM01 = @p2", datFechaClienteN, CInt(strNumeroClient) + 1, CDec(idMovimG))
                                     Else
                                         ICLSManttoTablas.operacion("UPDATE FECHA_CLIENTE SET CFECHAEX01 = {^" & datFechaClienteN.ToString("yyyy/MM/dd") & "}, NUMMOVFC = " & CInt(strNumeroClient) + 1 &
@@ -156,7 +156,7 @@ Partial Public Class FrmVts03
                                         ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "La operación solicitada no se realizará, no tiene instalado MS Outlook", 2)
                                 End Select
 
-                                If sTipoSistema <> "AdminPAQ" Then ' Enmienda: mgw10010 es admMovimientos en el servidor SQL; fechas con parámetros
+                                If sTipoSistema <> "AdminPAQ" Then
                                     ClsFuncionesTK.ConsultaParametros("UPDATE admMovimientos SET CFECHAEXTRA = @p0, COBSERVAMOV = @p1 WHERE CIDMOVIMIENTO = @p2", datFechaEntregaN, Trim$(txtDObserva.Text), CDec(idMovimG))
                                     ClsFuncionesTK.ConsultaParametros("UPDATE PLANEA_PRODUCCION SET CFECHAEX01 = @p0 WHERE CIDMOVIM01 = @p1", datFechaEntregaN, CDec(idMovimG))
                                 Else

@@ -51,7 +51,7 @@ Partial Public Class FrmVts03
                     Next
                 End If
 
-                If sTipoSistema <> "AdminPAQ" Then ' Enmienda: mgw10010 es admMovimientos en el servidor SQL
+                If sTipoSistema <> "AdminPAQ" Then
                     ClsFuncionesTK.ConsultaParametros("UPDATE admMovimientos SET CIMPORTEEXTRA2 = 0 WHERE CIDMOVIMIENTO = @p0", CDec(idMovimG))
                 Else
                     ICLSManttoTablas.operacion("UPDATE MGW10010 SET cimporte02 = 0 WHERE CIDMOVIM01 = " & idMovimG)
@@ -168,7 +168,6 @@ Partial Public Class FrmVts03
 
                         '*** Inserta en el log de entregas parciales
                         If _fila.RowState = DataRowState.Added AndAlso sTipoSistema <> "AdminPAQ" Then
-                            ' Enmienda: en el servidor SQL, con parámetros (las fechas {^…} y CHR() son de FoxPro); mgw10010 es admMovimientos
                             ClsFuncionesTK.ConsultaParametros("INSERT INTO LOG_ENTREGAS_PARCIALES (IDDOC, IDMOV, FPEDIDO, CODIGOC, NOMBREC, FECHAANT, FECHANUE, CANTIDAD, LOGACT, PRECIOANT, PRECIONVO, OBSERVA, embarque, cantidadr, fechar) " & _
                                 "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, 0, @p12, @p13)", CDec(strIdDoc), CDec(strIdMov), CDec(strFPedido), strCodigoC, strNombreC, dttFAnt, dttFNvo, CDec(strCantidad), fechaServer, CDec(strPAnt), CDec(strPNvo), strObserva, CDec(strCantR), dttFDef)
                             ICLSManttoTablas.mtoSeguimientoLog(strFPedido, 7, 3, 0, "", ".F.", ".F.", "", "", 0)
@@ -200,7 +199,7 @@ Partial Public Class FrmVts03
                         '*** UPDATE
                         If _fila.RowState <> DataRowState.Deleted Then
                             '*** Modifica fechas en el log de entregas parciales
-                            If _fila.Item("embarque") = 0 AndAlso sTipoSistema <> "AdminPAQ" Then ' Enmienda: con parámetros en el servidor SQL
+                            If _fila.Item("embarque") = 0 AndAlso sTipoSistema <> "AdminPAQ" Then
                                 ClsFuncionesTK.ConsultaParametros("UPDATE LOG_ENTREGAS_PARCIALES SET FECHANUE = @p0, CANTIDAD = @p1, OBSERVA = @p2, cantidadr = @p3, fechar = @p4 WHERE ident = @p5", dttFNvo, CDec(strCantidad), strObserva, CDec(strCantR), dttFDef, CInt(_fila.Item("ident")))
                             ElseIf _fila.Item("embarque") = 0 Then
                                 ICLSManttoTablas.operacion("UPDATE LOG_ENTREGAS_PARCIALES SET FECHANUE = {^" & dttFNvo.ToString("yyyy/MM/dd") & "}, " & _

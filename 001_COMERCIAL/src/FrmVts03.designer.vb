@@ -411,7 +411,7 @@ Partial Class FrmVts03
         '
         'FechaD
         '
-        Me.FechaD.DataPropertyName = "fechaD" ' Enmienda: el nombre de la consulta y de CargarDetalles (la rejilla de Mono distingue mayúsculas)
+        Me.FechaD.DataPropertyName = "fechaD"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.FechaD.DefaultCellStyle = DataGridViewCellStyle4
         Me.FechaD.HeaderText = "Fecha de Entrega"

@@ -33,7 +33,6 @@ Partial Public Class FrmVts07
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         Me.bg = New BackgroundWorker
-        ' Enmienda: documentoAltonivel lee de cada partida las celdas "Column5" (orden) y "Column4" ("DEV"), que el diseño no trae
         dgvDocumento.Columns.Add("Column5", "") : dgvDocumento.Columns("Column5").Visible = False
         dgvDocumento.Columns.Add("Column4", "") : dgvDocumento.Columns("Column4").Visible = False
     End Sub

@@ -74,7 +74,6 @@ Partial Public Class FrmVts07
                         cadena = ""
                         cont = 0
                         For i As Integer = 0 To dgvFacturasP.RowCount - 1
-                            ' Enmienda: casilla Column4 y folio Cfolio de la rejilla (llenarGridFactura)
                             If dgvFacturasP.Rows(i).Cells("Column4").Value = True Then 'checkbox seleccionado
                                 cadena = cadena & "mov_embarque.folio=" & dgvFacturasP.Item("Cfolio", i).Value & " OR "
                             End If

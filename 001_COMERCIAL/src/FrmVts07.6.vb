@@ -10,8 +10,6 @@ Partial Public Class FrmVts07
     Private Sub mover(ByVal indice As Integer)
         Try
             txtCli.Text = dtTotal(indice - 1)(1)
-            ' Enmienda: columnas de dtTotal según su SELECT (0 pedido, 1 razón, 2 pedido, 3 idclien01, 4 rfc, 5 calle,
-            ' 6 colonia, 7 código de cliente, 8 agente, 9 estatus, 10 dirección, 11 folio del embarque)
             txtrfc.Text = dtTotal(indice - 1)(4)
             txtDir.Text = Trim(dtTotal(indice - 1)(5).ToString) & " " & Trim(dtTotal(indice - 1)(6).ToString)
             txtCodCli.Text = Trim(dtTotal(indice - 1)(7))
@@ -20,7 +18,6 @@ Partial Public Class FrmVts07
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtNuevo = IClsDevuelveDts.DevuelveDTS("Cnombrep01,cantidad,pedido,Movorigen,Cidprodu01,Ccodigoa01,Folio,idmov", "mov_embarque INNER JOIN mgw10003 ON mov_embarque.Cidalmacen=mgw10003.Cidalmacen", "WHERE folio=" & dtTotal(indice - 1)(12) & " AND idclien01=" & dtTotal(indice - 1)(0) & "AND smaquila=0", 0).Tables(1)
             Else
-                ' Enmienda: folio (11) e idclien01 (3) de dtTotal, la tabla única de DevuelveDTS y la llave idemb de mov_embarque
                 dtNuevo = IClsDevuelveDts.DevuelveDTS("Cnombrep01,cantidad,pedido,Movorigen,Cidprodu01,CCODIGOALMACEN,Folio,idemb", "mov_embarque INNER JOIN admAlmacenes M3 ON mov_embarque.Cidalmacen=m3.Cidalmacen", "WHERE folio=" & dtTotal(indice - 1)(11) & " AND idclien01=" & dtTotal(indice - 1)(3) & " AND smaquila=0", 0).Tables(0)
             End If
             dgvDocumento.Rows.Clear()
@@ -33,8 +30,6 @@ Partial Public Class FrmVts07
                 Else
                     dgvDocumento.Item(1, index).Value = Trim(IClsDevuelveDts.DevuelveValor("CCODIGOPRODUCTO", "admProductos", "WHERE CIDPRODUCTO=" & dtNuevo(index)(4).ToString, "S"))
                 End If
-                ' Enmienda: columnas de dgvDocumento por su nombre (el diseño tiene 11: Part., codigo, descrip, cant, precio,
-                ' importe, Idmov, Column6 idProd, almacen, folio PedCli, idemb)
                 dgvDocumento.Item("idemb", index).Value = dtNuevo(index)(7).ToString
                 dgvDocumento.Item("cant", index).Value = dtNuevo(index)(1).ToString
                 dgvDocumento.Item(6, index).Value = dtNuevo(index)(3).ToString '' movorigen

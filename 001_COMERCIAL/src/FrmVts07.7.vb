@@ -37,7 +37,7 @@ Partial Public Class FrmVts07
                     ' Sums the quantity column across all grid rows. For example, rows of 2 and
                     ' 3.5 give 5.5.
                     For r As Integer = 0 To dgvDocumento.RowCount - 1 'Recorremos el datagrid que tiene las partidas del documento.
-                        total += dgvDocumento.Item("cant", r).Value ' Enmienda: la cantidad (la columna 1 es el código)
+                        total += dgvDocumento.Item("cant", r).Value
                     Next
                     doc_orig = total
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -56,7 +56,7 @@ Partial Public Class FrmVts07
                     ' MM/dd/yyyy. Only a result of 1 goes on to addresses, quantities and links;
                     ' any other value skips them without a message.
                     cvariable = IClsFuncionesSDK.documentoAltonivel(fecha1.ToString("MM/dd/yyyy"), conceptoPredeterm, dgvDocumento, "Alta RenvoRo", moneda1, txtCodCli.Text, agente1, 1, 0, 0, txtserie.Text, 0, 0, 0, 0, "", 0, 0, 0)
-                    If cvariable = 0 Then ' Enmienda: documentoAltonivel devuelve 0 cuando el documento quedó dado de alta
+                    If cvariable = 0 Then
                         'Recuperamos el domicilio
                         Dim dtCliente As DataTable
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -146,7 +146,7 @@ Partial Public Class FrmVts07
                                 ' The shipment line records the id of the movement that billed it.
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                     IClsManttoTablas.operacion("UPDATE mov_embarque SET Movfinal=" & IClsFuncionesSDK.idMovimientos(i) & " WHERE  idmov=" & dgvDocumento.Item("idemb", i).Value)
-                                Else ' Enmienda: en el servidor SQL la llave de mov_embarque es idemb
+                                Else
                                     IClsManttoTablas.operacion("UPDATE mov_embarque SET Movfinal=" & IClsFuncionesSDK.idMovimientos(i) & " WHERE  idemb=" & dgvDocumento.Item("idemb", i).Value)
                                 End If
 

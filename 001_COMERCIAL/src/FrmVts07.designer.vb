@@ -1130,7 +1130,7 @@ Partial Class FrmVts07
         'Idmov
         '
         Me.Idmov.HeaderText = "Idmov"
-        Me.Idmov.Name = "idmov" ' Enmienda: el nombre con que lo leen mover y Guardar (la rejilla de Mono distingue mayúsculas)
+        Me.Idmov.Name = "idmov"
         Me.Idmov.ReadOnly = True
         Me.Idmov.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Idmov.Visible = False

@@ -104,7 +104,6 @@ Module Funciones_Globales
     ''' SQL Server.
     ''' </summary>
     Public Function ValorFoxPro(b As Boolean) As String
-        ' Enmienda: "AdminPAQ" es la ruta FoxPro, como lo lee el resto del código (estaba invertido).
         If b Then
             'Comparacion Provisional
             If OdbConnection.sTipoSistema = "AdminPAQ" Then

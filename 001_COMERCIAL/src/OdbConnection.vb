@@ -88,8 +88,6 @@ Module OdbConnection
     Public bFrmEmpresa As Byte = Nothing
     Public buscaF3 As Byte = 0
     'esta funcion creara una instancia que se almacenaera en una propiedad
-    ' Enmienda: sin New; Mono no construye un OleDbConnection y, como campo del módulo, impedía
-    ' cargar OdbConnection en toda ruta. Se crea en CreaConnection, sólo en la ruta FoxPro.
     Public ODBConnection As OleDb.OleDbConnection
     Public SQLConnection As New SqlClient.SqlConnection
     Public SQLConnection2 As New SqlClient.SqlConnection
@@ -103,7 +101,6 @@ Module OdbConnection
     ''' </summary>
     Public Function CreaConnection(RUTADATOS As String, ByRef sTipoSystem As String)
 
-        ' Enmienda: "AdminPAQ" es la ruta FoxPro, como lo lee el resto del código (estaba invertido).
         If sTipoSystem = "AdminPAQ" Then
             ODBConnection = New OleDb.OleDbConnection("Provider=VFPOLEDB.1;Data Source=" & RUTADATOS & ";mode=share deny Read;BackGroudFetch=Yes")
         Else

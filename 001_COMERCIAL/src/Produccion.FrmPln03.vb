@@ -33,7 +33,6 @@ Partial Public Class FrmPln03
             Dim _FolioPlaneacionFin As Integer = txtFolioFinId.Text.Trim
 
             lOrdProd.Clear()
-            ' Enmienda: ninguna tabla tiene idlinea (ni la consulta del pizarrón lo trae); el filtro es por proceso.
             If _Proceso <> "TODOS" Then
                 Dim rows0 = From mapa In dtPlanea
                             Where mapa.Field(Of String)("proceso") = _Proceso And mapa.Field(Of String)("proceso") = _Proceso Select mapa _

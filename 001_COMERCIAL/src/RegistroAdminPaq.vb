@@ -114,7 +114,6 @@ Public Class RegistroAdminPaq
         If Not aKey Is Nothing Then
             OdbConnection.sInstancia = aKey.GetValue("Dirección IP.")
             OdbConnection.sInstancia = aKey.GetValue("Instancia")
-            ' Enmienda: con "Dirección IP." guardada (FrmGen15), la instancia es IP\Instancia, como la arma FrmGen15.
             If aKey.GetValue("Dirección IP.") IsNot Nothing Then OdbConnection.sInstancia = aKey.GetValue("Dirección IP.") & "\" & OdbConnection.sInstancia
             OdbConnection.sUsuario = aKey.GetValue("Usuario")
             OdbConnection.sPassword = aKey.GetValue("Contraseña")
@@ -153,8 +152,6 @@ Public Class RegistroAdminPaq
             End If
 
         End If
-        ' Enmienda: FrmGen18 guarda el tipo elegido en HKCR\.xlns\xl360sys (tipoSys), la clave cuya
-        ' existencia revisa get_TipoSistema; sin TIPOSISTEMA de la instalación se lee de ahí.
         If sTipo = "" And sResultado = "" Then
             aKey = Registry.ClassesRoot.OpenSubKey(".xlns\xl360sys", False)
             If Not aKey Is Nothing Then sResultado = aKey.GetValue("tipoSys")

@@ -37,7 +37,6 @@ Public Class frmRptCopper
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dtTabla5 = iCLSdevuelveDts.DevuelveDTS("distinct cidprodu01,M5.cnombrep01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "WHERE padre='0'").Tables(0)
         Else
-            ' Enmienda: fuera de AdminPAQ el catálogo de productos es admProductos (mgw10005 no existe).
             dtTabla5 = ClsFuncionesTK.ConsultaParametros("SELECT DISTINCT M5.CIDPRODUCTO cidprodu01,M5.CNOMBREPRODUCTO cnombrep01 FROM planea_produccion PP INNER JOIN admProductos M5 ON PP.idprodu01=M5.CIDPRODUCTO WHERE padre='0'")
         End If
     End Sub
@@ -306,7 +305,6 @@ Public Class frmRptCopper
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dtTabla6 = iCLSdevuelveDts.DevuelveDTS("distinct cidprodu01,M5.cnombrep01", "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01", "WHERE padre='0' and cidprodu01>=" & idInicio).Tables(0)
         Else
-            ' Enmienda: igual que la lista de inicio.
             dtTabla6 = ClsFuncionesTK.ConsultaParametros("SELECT DISTINCT M5.CIDPRODUCTO cidprodu01,M5.CNOMBREPRODUCTO cnombrep01 FROM planea_produccion PP INNER JOIN admProductos M5 ON PP.idprodu01=M5.CIDPRODUCTO WHERE padre='0' AND M5.CIDPRODUCTO>=@p0", CInt(idInicio))
         End If
         cmbProdFin.DataSource = dtTabla6

@@ -20,8 +20,6 @@ Partial Public Class FrmVts07
                 LblTitulo.Text = "Embarques Para Facturar"
                 ' opc filters the concepts loaded into cmbTipo below, so it must be set before the
                 ' catalog queries run.
-                ' Enmienda: los conceptos de factura son los del documento modelo 4 (Factura), como leen la cancelación
-                ' (CIDDOCUMENTO=4 / ciddocum02=4) y documentoAltonivel (precio y cliente sólo con tipo 4)
                 Me.opc = 4
             Else
                 Me.IClsConfiguraControl.InicializaForm(Me, "Elaboración de Remisiones")
@@ -88,7 +86,6 @@ Partial Public Class FrmVts07
             campos = "M8.CRAZONSOCIAL Crazonso01,M8.Crfc,M8.Cidmoneda Cidmoneda,M8.Cfolio,M10.CIDDOCUMENTO Ciddocum01,M10.CIDPRODUCTO Cidprodu01,M10.Cidalmacen,M10.CidUnidad,M10.Cprecio,M10.CIDMOVIMIENTO Cidmovim01,M8.CUNIDADESPENDIENTES Cunidade01,M8.Cfecha,S.Estado "
             tablas = "admDocumentos as M8 INNER JOIN admMovimientos as M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO INNER JOIN Seguimiento as S ON M8.cfolio=S.cfolio"
             sWhere = "WHERE CIDCONCEPTODOCUMENTO=2"
-            ' Enmienda: DevuelveDTS llena una sola tabla
             dtDocumento = IClsDevuelveDts.DevuelveDTS(campos, tablas, sWhere, enumTipoConexion.VelrilorWin).Tables(0)
             Me.dtFacturas = IClsDevuelveDts.DevuelveDTS("distinct(pedido)as pedido,U.Nombre,E.elaboro, 0 as estatus", "doc_embarque as E INNER JOIN Cat_Unidades as U ON E.unidad =U.unidad INNER JOIN Mov_embarque as Mov ON E.folio=mov.folio INNER JOIN admDocumentos as M8 ON Mov.Pedido=M8.Cfolio ", "WHERE estatus=1 and mov.movfinal=0 AND M8.CIDDOCUMENTO=2", enumTipoConexion.VelrilorWin).Tables(0)
         End If
@@ -120,8 +117,6 @@ Partial Public Class FrmVts07
         ' This query runs on the UI thread against the Sql connection and replaces whatever
         ' llenarTablas left in dtFacturas. The grid is built only from this result.
         Me.dtFacturas = IClsDevuelveDts.DevuelveDTS("DISTINCT doc_embarque.folio,Nombre,elaboro,0 estatus,Mov_embarque.folio", "doc_embarque INNER JOIN Cat_Unidades ON doc_embarque.unidad =Cat_Unidades.unidad INNER JOIN Mov_embarque ON doc_embarque.folio=Mov_embarque.folio", "WHERE estatus=1 AND Mov_embarque.movfinal =0", enumTipoConexion.Sql).Tables(0)
-        ' Enmienda: columnas de la rejilla del diseño (Column1 folio, Column14 transporte, Column16 elaboró, Column4 selección,
-        ' Cfolio folio oculto) y de la consulta (folio, Nombre, elaboro)
         For i = 0 To Me.dtFacturas.Rows.Count - 1
             Me.dgvFacturasP.Rows.Add()
             Me.dgvFacturasP.Item("Column1", i).Value = Me.dtFacturas(i)("folio")

@@ -5,7 +5,7 @@ cd "$(dirname "$0")/.."
 export MONO_IOMAP=all DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
 dotnet build COMERCIAL.slnx -c Debug -v q -nologo || exit 1
 # a stand-in that was already running is left running
-if ! (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; then
+if ! (exec 3<>/dev/tcp/127.0.0.1/${SQLSERVER_PUERTO:-1433}) 2>/dev/null; then
   bash stubs/sqlserver/start.sh || exit 1
   trap 'bash stubs/sqlserver/stop.sh' EXIT
 fi

@@ -1,12 +1,13 @@
 #!/bin/bash
 # Starts the stand-in SQL Server: a private PostgreSQL 15 cluster (in .run/, loopback and a
-# unix socket only) and the TDS front end on 127.0.0.1:1433 (SQLSERVER_PUERTO changes the port).
+# unix socket only; SQLSERVER_PG_PUERTO changes its port) and the TDS front end on 127.0.0.1:1433
+# (SQLSERVER_PUERTO changes the port).
 # The first start creates the cluster and loads compat.sql, general.sql and empresa.sql.
 set -e
 D="$(cd "$(dirname "$0")" && pwd)"
 R="$D/.run"
 PGBIN=/usr/lib/postgresql/15/bin
-PGPUERTO=54329
+PGPUERTO="${SQLSERVER_PG_PUERTO:-54329}"
 PUERTO="${SQLSERVER_PUERTO:-1433}"
 export DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
 PG="Host=$R;Port=$PGPUERTO;Username=postgres;Database=sqlserver"

@@ -5,7 +5,8 @@ Imports System.Reflection
 Module Comun
     Sub AbreEmpresaDemo()
         OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
+        ' El puerto del suplente, si no es el 1433 (SQLSERVER_PUERTO, como en stubs/sqlserver/start.sh).
+        OdbConnection.sInstancia = "127.0.0.1" & If(Environ("SQLSERVER_PUERTO") = "", "", "," & Environ("SQLSERVER_PUERTO"))
         OdbConnection.sUsuario = "sa"
         OdbConnection.sPassword = "sa"
         OdbConnection.sBaseDatos = "adEmpresaDemo"

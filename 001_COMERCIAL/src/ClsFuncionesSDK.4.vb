@@ -22,17 +22,17 @@ Partial Public Class ClsFuncionesSDK
             For i = 0 To dgvMovimientos.RowCount - 1
                 existenciActual = 0
                 ExisteLote = dgvMovimientos.Item(2, i).Value
-                AcumuladoLotes = iclsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & dgvMovimientos.Item(1, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'", "S")
+                AcumuladoLotes = iclsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'", "S")
                 If AcumuladoLotes <> "NULL" Then
                     If tipoMovimiento = "Entrada" Then
-                        existenciActual = CDbl(AcumuladoLotes) + CDbl(dgvMovimientos.Item(7, i).Value)
+                        existenciActual = CDbl(AcumuladoLotes) + CDbl(dgvMovimientos.Item(3, i).Value)
                     Else
-                        existenciActual = CDbl(AcumuladoLotes) - CDbl(dgvMovimientos.Item(5, i).Value)
+                        existenciActual = CDbl(AcumuladoLotes) - CDbl(dgvMovimientos.Item(3, i).Value)
                     End If
                     If sTipoSistema = "AdminPAQ" Then
                         iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada=" & fecha.ToString("{^yyyy/MM/dd}") & " WHERE Cidprodu01=" & dgvMovimientos.Item(4, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'")
                     Else
-                        iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada='" & fecha.ToString("yyyyMMdd") & "' WHERE Cidprodu01=" & dgvMovimientos.Item(4, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'")
+                        iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada='" & fecha.ToString("yyyyMMdd") & "' WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'")
                     End If
                 Else
                     If tipoMovimiento = "Entrada" Then
@@ -57,7 +57,7 @@ Partial Public Class ClsFuncionesSDK
                         If sTipoSistema = "AdminPAQ" Then
                             iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) value (" & dgvMovimientos.Item(3, i).Value & "," & CDbl(dgvMovimientos.Item(7, i).Value) & ",'" & dgvMovimientos.Item(2, i).Value & "'," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & TipoMov & ",0,0,0)")
                         Else
-                            iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) values (" & dgvMovimientos.Item(8, i).Value & "," & CDbl(dgvMovimientos.Item(4, i).Value) & ",'" & dgvMovimientos.Item(2, i).Value & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "'," & TipoMov & ",0,0,0)")
+                            iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) values (" & dgvMovimientos.Item(5, i).Value & "," & CDbl(dgvMovimientos.Item(3, i).Value) & ",'" & dgvMovimientos.Item(2, i).Value & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "'," & TipoMov & ",0,0,0)")
                         End If
                     End If
                 End If
@@ -65,20 +65,20 @@ Partial Public Class ClsFuncionesSDK
                 Dim aAncar As String = dgvMovimientos.Item(10, i).Value
                 Dim ActualAncAR As String
                 If tipoMovimiento = "Entrada" Then
-                    ActualAncAR = iclsDevuelveDts.DevuelveValor("Ent_prod", "planea_produccion", "WHERE Ident=" & dgvMovimientos.Item(12, i).Value, "S")
+                    ActualAncAR = iclsDevuelveDts.DevuelveValor("Ent_prod", "planea_produccion", "WHERE Ident=" & dgvMovimientos.Item(8, i).Value, "S")
                 Else
-                    ActualAncAR = iclsDevuelveDts.DevuelveValor("Salida_act", "planea_produccion", "WHERE Ident=" & dgvMovimientos.Item(13, i).Value, "S")
+                    ActualAncAR = iclsDevuelveDts.DevuelveValor("Salida_act", "planea_produccion", "WHERE Ident=" & dgvMovimientos.Item(8, i).Value, "S")
                 End If
                 If ActualAncAR = "0" Or ActualAncAR = "NULL" Then
                     ActualAncAR1 = 0
                 Else
                     ActualAncAR1 = ActualAncAR
                 End If
-                ActualAncAR1 = ActualAncAR1 + CDbl(dgvMovimientos.Item(16, i).Value)
+                ActualAncAR1 = ActualAncAR1 + CDbl(dgvMovimientos.Item(3, i).Value)
                 If tipoMovimiento = "Entrada" Then
-                    iClsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & ActualAncAR1 & " WHERE Ident =" & dgvMovimientos.Item(0, i).Value)
+                    iClsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & ActualAncAR1 & " WHERE Ident =" & dgvMovimientos.Item(8, i).Value)
                 Else
-                    iClsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & ActualAncAR1 & " WHERE Ident =" & dgvMovimientos.Item(0, i).Value)
+                    iClsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & ActualAncAR1 & " WHERE Ident =" & dgvMovimientos.Item(8, i).Value)
                     Dim EntradaActual As Double = iclsDevuelveDts.DevuelveValor("Ent_prod", "planea_produccion", "WHERE Ident =" & dgvMovimientos.Item(19, i).Value, "I")
                     If EntradaActual > 0 Then
                         iClsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & EntradaActual - CDbl(dgvMovimientos.Item(17, i).Value) & " WHERE Ident =" & dgvMovimientos.Item(9, i).Value)
@@ -125,13 +125,13 @@ Partial Public Class ClsFuncionesSDK
                         cantidadUpdate = 0
                     Next
                 Else
-                    If Trim(dgvMovimientos.Item(6, i).Value) = "1" Then
+                    If Trim(dgvMovimientos.Item(10, i).Value) = "1" Then
                         If dgvMovimientos.Item(1, i).Value.ToString.Contains("-") Then
                             Dim TomaidSerie As String = dgvMovimientos.Item(13, i).Value.ToString
                             Dim Serie() As String = TomaidSerie.Split("-")
                             DatoConsulta = iclsDevuelveDts.DevuelveValor("Salida_act", "planeaseries", " WHERE Ident=" & Serie(1), "S")
                         Else
-                            DatoConsulta = iclsDevuelveDts.DevuelveValor("Salida_act", "planea_produccion", "" & " WHERE Ident=" & dgvMovimientos.Item(4, i).Value, "S")
+                            DatoConsulta = iclsDevuelveDts.DevuelveValor("Salida_act", "planea_produccion", "" & " WHERE Ident=" & dgvMovimientos.Item(8, i).Value, "S")
 
                         End If
                     Else
@@ -145,11 +145,11 @@ Partial Public Class ClsFuncionesSDK
                         cantidadUpdate = DatoConsulta
                     End If
                     If tipoMovimiento = "Entrada" Then
-                        cantidadUpdate = cantidadUpdate - CDbl(dgvMovimientos.Item(8, i).Value)
+                        cantidadUpdate = cantidadUpdate - CDbl(dgvMovimientos.Item("cant", i).Value)
                     ElseIf tipoMovimiento = "EntradaDistri" Then
-                        cantidadUpdate = cantidadUpdate - CDbl(dgvMovimientos.Item(5, i).Value)
+                        cantidadUpdate = cantidadUpdate - CDbl(dgvMovimientos.Item("cant", i).Value)
                     Else
-                        cantidadUpdate = cantidadUpdate + CDbl(dgvMovimientos.Item(15, i).Value)
+                        cantidadUpdate = cantidadUpdate + CDbl(dgvMovimientos.Item("cant", i).Value)
                     End If
                     If Trim(dgvMovimientos.Item(10, i).Value) = "1" Then
                         If dgvMovimientos.Item(1, i).Value.ToString.Contains("-") Then
@@ -159,7 +159,7 @@ Partial Public Class ClsFuncionesSDK
                             Dim CantidadProduced As Double = iclsDevuelveDts.DevuelveValor("Salida_act", "planea_produccion", "WHERE Ident =" & Serie(0), "I")
                             iClsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & cantidadUpdate + CantidadProduced & " WHERE Ident =" & Serie(0))
                         Else
-                            iClsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & cantidadUpdate & " WHERE Ident =" & dgvMovimientos.Item(0, i).Value)
+                            iClsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & cantidadUpdate & " WHERE Ident =" & dgvMovimientos.Item(8, i).Value)
 
                         End If
                     Else

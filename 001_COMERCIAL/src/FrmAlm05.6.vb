@@ -149,7 +149,7 @@ Partial Public Class FrmAlm05
 
                             ' Stock is rounded to iDecimalesUnidades and converted back to Double.
                             ' Digit grouping is off so the text has no separators when read back.
-                            totalExis = FormatNumber(iclsFuncionesTk.ExistenciasAdmin(dtComponentesAdmin(i).Item(1).ToString.Trim, ExistenciasWS), OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False)
+                            totalExis = FormatNumber(iclsFuncionesTk.ExistenciasAdmin(dtComponentesAdmin(i).Item(2).ToString.Trim, ExistenciasWS), OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.False)
 
                             ' Stock is converted only when the unit abbreviation differs. A factor
                             ' of 12 with 36 in stock gives (1 / 12) * 36 = 3.
@@ -165,7 +165,7 @@ Partial Public Class FrmAlm05
 
 
                             'Agrega el componente identificado con la etiqueta Existencias para poder configurarlo
-                            If totalExis < CDbl(dtComponentesAdmin(i).Item(5)) = 0 Then
+                            If totalExis < CDbl(dtComponentesAdmin(i).Item(3)) = 0 Then
                                 bExiste = 1
                             Else
                                 cambio = cambio
@@ -175,7 +175,7 @@ Partial Public Class FrmAlm05
                             ' The shown requirement is the material quantity less the reserved
                             ' amount.
                             dgvExistencias.Rows.Add(dtComponentesAdmin(i).Item(3), dtComponentesAdmin(i).Item(0), FormatNumber(existencias, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True),
-                            FormatNumber(CDbl(dtComponentesAdmin(i).Item(5)) - CDbl(dtComponentesAdmin(i).Item(6)), OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False))
+                            FormatNumber(CDbl(dtComponentesAdmin(i).Item(3)) - CDbl(dtComponentesAdmin(i).Item(10)), OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False))
 
 
 
@@ -203,10 +203,10 @@ Partial Public Class FrmAlm05
                             Dim dtSustitutoDetalle As DataTable
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 dtSustitutoDetalle = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,CNOMBREP01,idprodh",
-                                                                                 "sustitucionmulti SM inner join MGW10005 PT on SM.idprodh=PT.CIDPRODU01", "where SM.idprodp=" & dtComponentesAdmin(i).Item(0), 0).Tables(0)
+                                                                                 "sustitucionmulti SM inner join MGW10005 PT on SM.idprodh=PT.CIDPRODU01", "where SM.idprodp=" & dtComponentesAdmin(i).Item(2), 0).Tables(0)
                             Else
                                 dtSustitutoDetalle = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,CNOMBREPRODUCTO,idprodh",
-                                                                                 "sustitucionmulti SM inner join admProductos PT on SM.idprodh=PT.CIDPRODUCTO", "where SM.idprodp=" & dtComponentesAdmin(i).Item(0), 0).Tables(0)
+                                                                                 "sustitucionmulti SM inner join admProductos PT on SM.idprodh=PT.CIDPRODUCTO", "where SM.idprodp=" & dtComponentesAdmin(i).Item(2), 0).Tables(0)
                             End If
 
 
@@ -215,7 +215,7 @@ Partial Public Class FrmAlm05
                                 Dim totalExisSust As Double = iclsFuncionesTk.ExistenciasAdmin(dtSustitutoDetalle(i2).Item(2).ToString.Trim, ExistenciasWS)
                                 dgvExistencias.Rows.Add(dtSustitutoDetalle(i2).Item(0), dtSustitutoDetalle(i2).Item(1),
                                                     FormatNumber(totalExisSust, OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.True),
-                                                    FormatNumber(CDbl(dtComponentesAdmin(i).Item(5)) * CDbl(dgvComponente.Item(5, f).Value), OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True),
+                                                    FormatNumber(CDbl(dtComponentesAdmin(i).Item(3)) * CDbl(dgvComponente.Item(5, f).Value), OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True),
                                                     dtComponentesAdmin(i).Item(2), f)
                                 ' SkyBlue marks substitute rows. They are not part of the shortage
                                 ' colouring.

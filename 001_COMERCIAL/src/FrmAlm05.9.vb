@@ -15,7 +15,7 @@ Partial Public Class FrmAlm05
             iIdOrden = iclsDevuelveDts.DevuelveValor("TOP 1 iddocto", "transacciodocto", "ORDER BY iddocto desc", "S").Trim()
 
             iclsFuncionesSDK.iniciaSDK()
-            iFolioDocto = iclsFuncionesSDK.documentoAltonivel(fechamovs.ToString("MM/dd/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 0, 1, "", 0, 0, iIdOrden, 1, "", 0, Tipo_Docto.Traslado, 1)
+            iFolioDocto = iclsFuncionesSDK.documentoAltonivel(fechamovs.ToString("MM/dd/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 0, 0, "", 0, 0, iIdOrden, 1, "", 0, Tipo_Docto.Traslado, 1)
 
             iclsFuncionesSDK.terminaSDK()
 
@@ -281,10 +281,10 @@ Partial Public Class FrmAlm05
             For pl As Integer = 0 To DgvEntradas.RowCount - 1
 
                 If tipoMovimiento = "Entrada" Then
-                    Dim scodigop As String = iclsDevuelveDts.DevuelveValor("codigo", "planea_produccion", "WHERE ident=" & DgvEntradas.Item(0, pl).Value, "S").Trim()
-                    Dim cantFam As String = iclsDevuelveDts.DevuelveValor("serie", "planea_produccion", "WHERE ident=" & DgvEntradas.Item(7, pl).Value, "S").Trim()
-                    Dim corden As String = iclsDevuelveDts.DevuelveValor("orden", "planea_produccion", "WHERE ident=" & DgvEntradas.Item(10, pl).Value, "S").Trim()
-                    Dim iEntAct As Double = DgvEntradas.Item(2, pl).Value
+                    Dim scodigop As String = iclsDevuelveDts.DevuelveValor("codigo", "planea_produccion", "WHERE ident=" & DgvEntradas.Item(8, pl).Value, "S").Trim()
+                    Dim cantFam As String = iclsDevuelveDts.DevuelveValor("serie", "planea_produccion", "WHERE ident=" & DgvEntradas.Item(8, pl).Value, "S").Trim()
+                    Dim corden As String = iclsDevuelveDts.DevuelveValor("orden", "planea_produccion", "WHERE ident=" & DgvEntradas.Item(8, pl).Value, "S").Trim()
+                    Dim iEntAct As Double = DgvEntradas.Item(3, pl).Value
 
                     If cantFam = "NULL" Then
                         cantFam = "1"
@@ -303,7 +303,7 @@ Partial Public Class FrmAlm05
                         Dim acum As Double = 0
 
                         If dtentrada(p).Item(1) > 1 Then
-                            acum = CDbl(dtentrada(p).Item(2)) + CDbl(dtentrada(p).Item(3)) * iEntAct
+                            acum = CDbl(dtentrada(p).Item(3)) + CDbl(dtentrada(p).Item(4)) * iEntAct
 
                             If cantFam = 1 Then
                                 iclsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & acum & " WHERE Ident =" & dtentrada(p).Item(0).ToString().Trim())

@@ -210,6 +210,10 @@ Public Class AlmacenTests
                     End Using
                     Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
                     Assert.Equal(1, frm.dgvComponente.RowCount)
+                    ' Checar Exist.: la materia prima de la orden con lo requerido (10).
+                    Llama(frm, "tsbagregar_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvExistencias.RowCount = 2, String.Join(" | ", avisos))
+                    Assert.Equal("MP001|10", frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
                     Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
                     espera()
                 End Using
@@ -217,11 +221,15 @@ Public Class AlmacenTests
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY D.CIDCONCEPTODOCUMENTO DESC", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
                 Assert.Equal({"2|MP001|1|10", "1|PT001|2|5"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                ' actualizaPlaneacion lleva la salida a la materia prima; la entrega, al producto terminado.
+                Dim plan = Sql("SELECT codigo, CAST(salida_act AS int), CAST(ent_prod AS int) FROM planea_produccion WHERE orden=9440 ORDER BY seccion")
+                Assert.Equal({"PT001|0|5", "MP001|10|10"}, plan.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
             End Sub)
         Finally
             COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM acumuladolotestk WHERE Cidprodu01=1 AND lote='2'")
             BorraOrdenAutomatica()
         End Try
     End Sub

@@ -377,7 +377,7 @@ Dim IDate As Date
             Exit Sub
         End If
         Select Case tipoMsn
-            Case 0
+            Case 0, Is < 0, Is > 3
                 lblMsn.ForeColor = Color.RoyalBlue
                 lblMsn.Text = mensaje
                 picMsn.Image = My.Resources.Info

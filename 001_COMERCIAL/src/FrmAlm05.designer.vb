@@ -227,7 +227,7 @@ Me.tstMenu.ImageScalingSize = New System.Drawing.Size(20, 20)
 Me.tstMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNuevo, Me.ToolStripSeparator3, Me.tsbExisten, Me.tsbGenera, Me.ToolStripSeparator4, Me.tsbGuardar, Me.tsbAcumulados, Me.ToolStripButton8})
 Me.tstMenu.Location = New System.Drawing.Point(0, 0)
 Me.tstMenu.Name = "tstMenu"
-Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
 Me.tstMenu.Size = New System.Drawing.Size(1125, 30)
 Me.tstMenu.TabIndex = 464
 Me.tstMenu.Text = "ToolStrip1"

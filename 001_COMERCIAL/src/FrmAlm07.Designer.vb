@@ -791,7 +791,7 @@ Partial Class FrmAlm07
         ToolStrip6.Items.AddRange(New ToolStripItem() {tsbAceptarMovEnl, tsbAnalizar, ToolStripSeparator2, tsbCancelarMovEnl})
         ToolStrip6.Location = New Point(0, 0)
         ToolStrip6.Name = "ToolStrip6"
-        ToolStrip6.RenderMode = ToolStripRenderMode.System
+        ToolStrip6.RenderMode = ToolStripRenderMode.ManagerRenderMode
         ToolStrip6.Size = New Size(722, 31)
         ToolStrip6.TabIndex = 4
         ToolStrip6.Text = "ToolStrip6"
@@ -1206,7 +1206,7 @@ Partial Class FrmAlm07
         ToolStrip1.Items.AddRange(New ToolStripItem() {tsbNuevo, tsbGuardar, tsbEliminar, tsbBuscar, ToolStripSeparator1, tsbSalir})
         ToolStrip1.Location = New Point(0, -2)
         ToolStrip1.Name = "ToolStrip1"
-        ToolStrip1.RenderMode = ToolStripRenderMode.System
+        ToolStrip1.RenderMode = ToolStripRenderMode.ManagerRenderMode
         ToolStrip1.Size = New Size(757, 41)
         ToolStrip1.TabIndex = 69
         ToolStrip1.Text = "ToolStrip1"
@@ -1460,7 +1460,7 @@ Partial Class FrmAlm07
         ToolStrip2.Items.AddRange(New ToolStripItem() {tsbAceptaLote, tsbCancelaLote, tsbAgregaCapa, ToolStripSeparator5})
         ToolStrip2.Location = New Point(0, 0)
         ToolStrip2.Name = "ToolStrip2"
-        ToolStrip2.RenderMode = ToolStripRenderMode.System
+        ToolStrip2.RenderMode = ToolStripRenderMode.ManagerRenderMode
         ToolStrip2.Size = New Size(468, 24)
         ToolStrip2.TabIndex = 246
         ToolStrip2.Text = "ToolStrip2"
@@ -1867,7 +1867,7 @@ Partial Class FrmAlm07
         ToolStrip4.Items.AddRange(New ToolStripItem() {tsbAceptaMult, tsbCancelarMult, ToolStripButton7})
         ToolStrip4.Location = New Point(0, 0)
         ToolStrip4.Name = "ToolStrip4"
-        ToolStrip4.RenderMode = ToolStripRenderMode.System
+        ToolStrip4.RenderMode = ToolStripRenderMode.ManagerRenderMode
         ToolStrip4.Size = New Size(179, 25)
         ToolStrip4.TabIndex = 247
         ToolStrip4.Text = "ToolStrip4"

@@ -446,7 +446,7 @@ Partial Class FrmAmp01
         Me.ToolStrip6.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAceptarMovEnl, Me.tsbCancelarMovEnl, Me.ToolStripSeparator2, Me.ToolStripButton13})
         Me.ToolStrip6.Location = New System.Drawing.Point(-615357106, 25)
         Me.ToolStrip6.Name = "ToolStrip6"
-        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip6.Size = New System.Drawing.Size(1436493, 69)
         Me.ToolStrip6.TabIndex = 23341572
         Me.ToolStrip6.Text = "ToolStrip6"
@@ -739,7 +739,7 @@ Partial Class FrmAmp01
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton2, Me.tsbAgregaCapa, Me.ToolStripSeparator5})
         Me.ToolStrip2.Location = New System.Drawing.Point(0, 25)
         Me.ToolStrip2.Name = "ToolStrip2"
-        Me.ToolStrip2.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip2.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip2.Size = New System.Drawing.Size(-2111712530, 39)
         Me.ToolStrip2.TabIndex = 1750319350
         Me.ToolStrip2.Text = "ToolStrip2"

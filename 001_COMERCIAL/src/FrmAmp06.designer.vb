@@ -123,7 +123,7 @@ Partial Class FrmAmp06
         Me.tstMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbagregar, Me.tsbNuevo, Me.tsbGuardar, Me.ToolStripSeparator1, Me.ToolStripButton8})
         Me.tstMenu.Location = New System.Drawing.Point(12, 0)
         Me.tstMenu.Name = "tstMenu"
-        Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.tstMenu.Size = New System.Drawing.Size(762, 29)
         Me.tstMenu.TabIndex = 11
         Me.tstMenu.Text = "ToolStrip1"

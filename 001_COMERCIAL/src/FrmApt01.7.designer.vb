@@ -62,7 +62,7 @@ Partial Class FrmApt01
         miniToolStrip.ImageScalingSize = New System.Drawing.Size(32, 32)
         miniToolStrip.Location = New System.Drawing.Point(20, 13)
         miniToolStrip.Name = "miniToolStrip"
-        miniToolStrip.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        miniToolStrip.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         miniToolStrip.Size = New System.Drawing.Size(1101, 41)
         miniToolStrip.TabIndex = 0
         '
@@ -209,7 +209,7 @@ Partial Class FrmApt01
         tstMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {tsbNuevo, ToolStripSeparator3, tsbAgregar, tsbEliminar, ToolStripSeparator4, tsbGuardar, tsbCerrarOp, ToolStripSeparator1, ToolStripButton2, tsbSalir})
         tstMenu.Location = New System.Drawing.Point(0, 0)
         tstMenu.Name = "tstMenu"
-        tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         tstMenu.Size = New System.Drawing.Size(606, 39)
         tstMenu.TabIndex = 0
         tstMenu.Text = "ToolStrip1"
@@ -417,7 +417,7 @@ Partial Class FrmApt01
         ToolStrip12.Items.AddRange(New System.Windows.Forms.ToolStripItem() {ToolStripButton18, ToolStripButton20})
         ToolStrip12.Location = New System.Drawing.Point(587, 18)
         ToolStrip12.Name = "ToolStrip12"
-        ToolStrip12.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        ToolStrip12.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         ToolStrip12.Size = New System.Drawing.Size(39, 25)
         ToolStrip12.TabIndex = 13
         ToolStrip12.Text = "ToolStrip12"

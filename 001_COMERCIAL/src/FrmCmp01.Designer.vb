@@ -383,7 +383,7 @@ Partial Class FrmCmp01
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TsbNuevo, Me.ToolStripSeparator1, Me.tsbEliminar, Me.tsbCancelar, Me.tsbPrint, Me.tsbGuardar, Me.ToolStripSeparator2, Me.ToolStripButton1, Me.TsbSalir})
         Me.ToolStrip1.Location = New System.Drawing.Point(16, 5)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip1.Size = New System.Drawing.Size(1082, 39)
         Me.ToolStrip1.TabIndex = 16
         Me.ToolStrip1.Text = "ToolStrip1"
@@ -1526,7 +1526,7 @@ Partial Class FrmCmp01
         Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbBorrar, Me.ToolStripSeparator3, Me.tsbAceptarRef, Me.ToolStripButton3, Me.tsbRefSalir, Me.ToolStripSeparator6})
         Me.ToolStrip2.Location = New System.Drawing.Point(26, 1)
         Me.ToolStrip2.Name = "ToolStrip2"
-        Me.ToolStrip2.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip2.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip2.Size = New System.Drawing.Size(1071, 34)
         Me.ToolStrip2.TabIndex = 16
         Me.ToolStrip2.Text = "ToolStrip2"
@@ -1618,7 +1618,7 @@ Partial Class FrmCmp01
         Me.ToolStrip5.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAceptarObserv, Me.tsbCancelarObserv})
         Me.ToolStrip5.Location = New System.Drawing.Point(351, -4)
         Me.ToolStrip5.Name = "ToolStrip5"
-        Me.ToolStrip5.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip5.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip5.Size = New System.Drawing.Size(109, 36)
         Me.ToolStrip5.TabIndex = 61
         Me.ToolStrip5.Text = "ToolStrip5"
@@ -1807,7 +1807,7 @@ Partial Class FrmCmp01
         Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripSeparator4, Me.ToolStripButton4, Me.ToolStripButton5, Me.ToolStripButton6, Me.ToolStripSeparator5})
         Me.ToolStrip3.Location = New System.Drawing.Point(1, 0)
         Me.ToolStrip3.Name = "ToolStrip3"
-        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip3.Size = New System.Drawing.Size(1145, 34)
         Me.ToolStrip3.TabIndex = 16
         Me.ToolStrip3.Text = "ToolStrip3"

@@ -269,7 +269,7 @@ Partial Class FrmCos01
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNuevo, Me.TsbCalcular, Me.TsbGastos, Me.tsbExporta, Me.tsbGrafico, Me.tsbAfecta, Me.ToolStripSeparator1, Me.tsbEstandar, Me.tsbCatGastos, Me.tsbOtroGasto, Me.tsbProrrateo, Me.ToolStripSeparator2, Me.tsbSalir})
         Me.ToolStrip1.Location = New System.Drawing.Point(47, 1)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip1.Size = New System.Drawing.Size(693, 29)
         Me.ToolStrip1.TabIndex = 5
         Me.ToolStrip1.Text = "ToolStrip1"
@@ -1971,7 +1971,7 @@ Partial Class FrmCos01
         Me.ToolStrip4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnAceptarEstru, Me.btnCanEstruc, Me.ToolStripSeparator4, Me.ToolStripButton9})
         Me.ToolStrip4.Location = New System.Drawing.Point(1, 1)
         Me.ToolStrip4.Name = "ToolStrip4"
-        Me.ToolStrip4.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip4.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip4.Size = New System.Drawing.Size(564, 22)
         Me.ToolStrip4.TabIndex = 30
         Me.ToolStrip4.Text = "ToolStrip4"

@@ -844,7 +844,7 @@ Partial Class FrmCos13
         Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnAcetDupEst, Me.btnCancelDup, Me.ToolStripButton3})
         Me.ToolStrip3.Location = New System.Drawing.Point(0, 3)
         Me.ToolStrip3.Name = "ToolStrip3"
-        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip3.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip3.Size = New System.Drawing.Size(204, 39)
         Me.ToolStrip3.TabIndex = 15
         Me.ToolStrip3.Text = "ToolStrip3"

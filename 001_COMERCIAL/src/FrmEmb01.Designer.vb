@@ -1975,7 +1975,7 @@ Partial Class FrmEmb01
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tstAgregar, Me.ToolStripSeparator1, Me.tstNuevo, Me.tstaceptar, Me.tstMover, Me.tstElimina, Me.ToolStripSeparator2, Me.tstImprimir, Me.tstActualizar, Me.tstLiberar, Me.TstSalir, Me.ToolStripSeparator3, Me.tstSuspencion})
         Me.ToolStrip1.Location = New System.Drawing.Point(60, 3)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip1.Size = New System.Drawing.Size(487, 41)
         Me.ToolStrip1.TabIndex = 7
         Me.ToolStrip1.Text = "ToolStrip1"

@@ -312,7 +312,7 @@ Partial Class FrmGen11
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbImprimir, Me.tsbDoctos, Me.ToolStripSeparator1, Me.tsbSalir})
         Me.ToolStrip1.Location = New System.Drawing.Point(92, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip1.Size = New System.Drawing.Size(413, 35)
         Me.ToolStrip1.TabIndex = 2
         Me.ToolStrip1.Text = "ToolStrip1"

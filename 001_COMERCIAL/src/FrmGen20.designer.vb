@@ -111,7 +111,7 @@ Partial Class FrmGen20
         Me.tstMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNuevo, Me.ToolStripSeparator3, Me.tsbEliminar, Me.tsbGuardar, Me.tsbImport, Me.tsbExports, Me.tsbSalir})
         Me.tstMenu.Location = New System.Drawing.Point(0, 0)
         Me.tstMenu.Name = "tstMenu"
-        Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.tstMenu.Size = New System.Drawing.Size(156, 30)
         Me.tstMenu.TabIndex = 1
         Me.tstMenu.Text = "ToolStrip1"

@@ -409,7 +409,7 @@ Partial Class FrmGen29_servicios
         ToolStrip5.Items.AddRange(New ToolStripItem() {tlbAceptar, tlbCancel})
         ToolStrip5.Location = New Point(0, 0)
         ToolStrip5.Name = "ToolStrip5"
-        ToolStrip5.RenderMode = ToolStripRenderMode.System
+        ToolStrip5.RenderMode = ToolStripRenderMode.ManagerRenderMode
         ToolStrip5.Size = New Size(252, 46)
         ToolStrip5.TabIndex = 9
         ToolStrip5.Text = "ToolStrip5"

@@ -244,7 +244,7 @@ Partial Class FrmPln06
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TsbNuevo, Me.ToolStripSeparator1, Me.tsbEliminar, Me.tsbCancelar, Me.tsbGuardar, Me.tsbPrint, Me.ToolStripSeparator2, Me.TsbSalir})
         Me.ToolStrip1.Location = New System.Drawing.Point(39, 4)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip1.Size = New System.Drawing.Size(590, 47)
         Me.ToolStrip1.TabIndex = 1
         Me.ToolStrip1.Text = "ToolStrip1"

@@ -105,11 +105,18 @@ Public Class FrmPrincipal
             Case "Devolucion" : tipoMovimiento = "Devolucion" : bDevolucion = 1
             Case "Facturas", "Remisiones" : tipoMovimiento = variante
         End Select
-        Dim frm As Form = AbreForma(p(0))
-        If frm Is Nothing Then Exit Sub
-        If p(0) = "FrmCos13" Then CallByName(frm, "sTipoGasto", CallType.Let, variante)
-        If p(0) = "FrmCos15" Then CallByName(frm, "sTipoCentro", CallType.Let, variante)
-        frm.ShowDialog()
+        ' Una forma que falla al crearse, al cargarse o en un manejador avisa y deja el programa abierto;
+        ' al cerrarse cualquier forma la ventana principal vuelve a estar habilitada (Mono puede dejarla deshabilitada).
+        Try
+            Dim frm As Form = AbreForma(p(0))
+            If frm Is Nothing Then Exit Sub
+            If p(0) = "FrmCos13" Then CallByName(frm, "sTipoGasto", CallType.Let, variante)
+            If p(0) = "FrmCos15" Then CallByName(frm, "sTipoCentro", CallType.Let, variante)
+            frm.ShowDialog()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Enabled = True
         ' Otra empresa abierta: el menú se ajusta a los permisos del usuario en ella.
         If p(0) = "FrmGen001_Empresas" And PRutaEmpresa <> "" Then ConfiguraPermisos()
     End Sub
@@ -159,7 +166,12 @@ Public Class FrmPrincipal
     End Function
 
     Private Sub tst_Click(sender As Object, e As EventArgs) Handles tst1.Click, tst2.Click, tst3.Click, tst4.Click, tst5.Click, tst6.Click, tst7.Click, tst8.Click
-        aem.ClicButtons(sender, bole)
+        Try
+            aem.ClicButtons(sender, bole)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Enabled = True
     End Sub
 
     ''' <summary>Habilita el menú según tblaccesostks del usuario en la empresa abierta.</summary>

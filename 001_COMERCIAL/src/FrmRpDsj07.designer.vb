@@ -113,7 +113,7 @@ Partial Class FrmRpDsj07
         Me.ToolStrip6.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAceptarMovEnl, Me.tsbCancelarMovEnl, Me.ToolStripSeparator2})
         Me.ToolStrip6.Location = New System.Drawing.Point(-3, -3)
         Me.ToolStrip6.Name = "ToolStrip6"
-        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip6.Size = New System.Drawing.Size(826, 25)
         Me.ToolStrip6.TabIndex = 0
         Me.ToolStrip6.Text = "ToolStrip6"

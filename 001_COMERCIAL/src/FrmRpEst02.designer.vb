@@ -545,7 +545,7 @@ Partial Class FrmRpEst02
         Me.tsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNuevo, Me.tsbSalir})
         Me.tsMenu.Location = New System.Drawing.Point(0, 0)
         Me.tsMenu.Name = "tsMenu"
-        Me.tsMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tsMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.tsMenu.Size = New System.Drawing.Size(566, 55)
         Me.tsMenu.TabIndex = 0
         Me.tsMenu.Text = "ToolStrip1"

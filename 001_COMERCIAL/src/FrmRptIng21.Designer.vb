@@ -104,7 +104,7 @@ Partial Class FrmRptIng21
         Me.tsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNuevo, Me.tsbSalir})
         Me.tsMenu.Location = New System.Drawing.Point(0, 0)
         Me.tsMenu.Name = "tsMenu"
-        Me.tsMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tsMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.tsMenu.Size = New System.Drawing.Size(313, 28)
         Me.tsMenu.TabIndex = 169
         Me.tsMenu.Text = "ToolStrip1"

@@ -101,7 +101,7 @@ Partial Class FrmUti01
         Me.tsMenu.Location = New System.Drawing.Point(0, 0)
         Me.tsMenu.Name = "tsMenu"
         Me.tsMenu.Padding = New System.Windows.Forms.Padding(0, 3, 0, 0)
-        Me.tsMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tsMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.tsMenu.Size = New System.Drawing.Size(256, 31)
         Me.tsMenu.TabIndex = 1
         Me.tsMenu.Text = "ToolStrip1"

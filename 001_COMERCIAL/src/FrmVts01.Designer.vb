@@ -919,7 +919,7 @@ Partial Class FrmVts01
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TstEmbarque, Me.tstLibera, Me.tstVerifica, Me.ToolStripSeparator1, Me.tstActualizar, Me.TstSalir, Me.ToolStripButton1, Me.ToolStripSeparator2})
         Me.ToolStrip1.Location = New System.Drawing.Point(21, 5)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip1.Size = New System.Drawing.Size(675, 41)
         Me.ToolStrip1.TabIndex = 3
         Me.ToolStrip1.Text = "ToolStrip1"

@@ -158,7 +158,7 @@ Partial Class FrmVts07
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbFactura, Me.TsbGuardar, Me.ToolStripSeparator1, Me.tsbVer, Me.tsbEmbarques, Me.tsbPedido, Me.tsbSalir})
         Me.ToolStrip1.Location = New System.Drawing.Point(1, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip1.Size = New System.Drawing.Size(1107, 71)
         Me.ToolStrip1.TabIndex = 222
         Me.ToolStrip1.Text = "ToolStrip1"

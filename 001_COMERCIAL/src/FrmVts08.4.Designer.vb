@@ -635,7 +635,7 @@ Partial Class FrmVts08
         Me.ToolStrip5.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAceptarObserv, Me.tsbCancelarObserv})
         Me.ToolStrip5.Location = New System.Drawing.Point(3, 0)
         Me.ToolStrip5.Name = "ToolStrip5"
-        Me.ToolStrip5.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip5.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip5.Size = New System.Drawing.Size(1304, 19)
         Me.ToolStrip5.TabIndex = 1
         Me.ToolStrip5.Text = "ToolStrip5"
@@ -724,7 +724,7 @@ Partial Class FrmVts08
         Me.ToolStrip6.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton2, Me.ToolStripButton11, Me.ToolStripButton12, Me.ToolStripSeparator4, Me.ToolStripButton13})
         Me.ToolStrip6.Location = New System.Drawing.Point(2, 0)
         Me.ToolStrip6.Name = "ToolStrip6"
-        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.ToolStrip6.Size = New System.Drawing.Size(1023, 18)
         Me.ToolStrip6.TabIndex = 0
         Me.ToolStrip6.Text = "ToolStrip6"

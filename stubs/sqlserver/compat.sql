@@ -25,6 +25,9 @@ CREATE FUNCTION tsql.str(n numeric, largo integer DEFAULT 10, decimales integer 
     FROM (SELECT round(n, least(decimales, 16))::text AS s) x$$;
 CREATE FUNCTION tsql.str(n double precision, largo integer DEFAULT 10, decimales integer DEFAULT 0) RETURNS text LANGUAGE sql IMMUTABLE AS
   'SELECT tsql.str(n::numeric, largo, decimales)';
+-- a string argument is converted to a number first, as SQL Server does ('' is 0)
+CREATE FUNCTION tsql.str(t text, largo integer DEFAULT 10, decimales integer DEFAULT 0) RETURNS text LANGUAGE sql IMMUTABLE AS
+  'SELECT tsql.str(tsql.num(t), largo, decimales)';
 CREATE FUNCTION tsql.getdate() RETURNS timestamp(3) LANGUAGE sql STABLE AS 'SELECT localtimestamp(3)';
 CREATE FUNCTION tsql.year(f timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(year FROM f)::integer';
 CREATE FUNCTION tsql.month(f timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(month FROM f)::integer';

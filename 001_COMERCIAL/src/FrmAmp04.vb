@@ -202,7 +202,7 @@ Public Class FrmAmp04
             ' Rounds to iDecimalesUnidades decimals through text. With 2 decimals, 1234.567
             ' becomes "1,234.57" and then 1234.57.
             dgvAutoMP("totalprod", a).Value = CDbl(FormatNumber(dgvAutoMP("totalprod", a).Value, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.True))
-            dgvAutoMP("saldo", a).Value = CDbl(FormatNumber(dgvAutoMP("saldo", a).Value, OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.UseDefault))
+            dgvAutoMP("saldo", a).Value = CDbl(FormatNumber(dgvAutoMP("saldo", a).Value, OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.UseDefault))
         Next
     End Sub
 
@@ -224,7 +224,7 @@ Public Class FrmAmp04
             bs.Filter = "orden_prod = '" & Trim(cmbÓrdenesProd.SelectedValue.ToString.Trim) & "' AND seccion <= 2"
 
             cmbProductos.DataSource = bs
-            cmbProductos.Text = ""
+            cmbProductos.SelectedIndex = -1
 
             ' An empty clone clears the grid but keeps its columns, so the Columns(...) lookups
             ' below still find them.
@@ -232,15 +232,15 @@ Public Class FrmAmp04
             dgvAutoMP.DataSource = dttFiltrado
 
             ICLSLlenaControl.TrimDataGridView(dgvAutoMP)
-            dgvAutoMP.Columns("seccion").Visible = False
+            dgvAutoMP.Columns("SECCION").Visible = False
             dgvAutoMP.Columns("orden_prod").Visible = False
             dgvAutoMP.Columns("ident").Visible = False
             dgvAutoMP.Columns("padre").Visible = False
-            dgvAutoMP.Columns("codpad").Visible = False
-            dgvAutoMP.Columns("cancel_vir").Visible = False
+            dgvAutoMP.Columns("codPad").Visible = False
+            dgvAutoMP.Columns("CANCEL_VIR").Visible = False
             dgvAutoMP.Columns("cmb_producto").Visible = False
-            dgvAutoMP.Columns("estado").Visible = False
-            dgvAutoMP.Columns("molde").Visible = False
+            dgvAutoMP.Columns("ESTADO").Visible = False
+            dgvAutoMP.Columns("MOLDE").Visible = False
             datCargados = 1
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -271,7 +271,7 @@ Public Class FrmAmp04
             ' ValueMember is switched only to read molde and must go back to codpad before
             ' SelectedValue is read again below. The code after this point reads SelectedValue as
             ' the parent code.
-            cmbProductos.ValueMember = "molde"
+            cmbProductos.ValueMember = "MOLDE"
             codigoPadre = ""
             ' A missing integrador comes back as the text "NULL" and is treated as "0". The
             ' product then goes through the component tree instead of ObtenerComponentesMPsMZC.
@@ -280,7 +280,7 @@ Public Class FrmAmp04
                 codigoPadre = 0
             End If
 
-            cmbProductos.ValueMember = "codpad"
+            cmbProductos.ValueMember = "codPad"
             'Si el padre es 0
             If Trim(codigoPadre) = "0" Then
                 'Validar si el producto seleccionado no tiene padre
@@ -330,15 +330,15 @@ Public Class FrmAmp04
                 ObtenerComponentesMPsMZC()
             End If
 
-            dgvAutoMP.Columns("seccion").Visible = False
+            dgvAutoMP.Columns("SECCION").Visible = False
             dgvAutoMP.Columns("orden_prod").Visible = False
             dgvAutoMP.Columns("ident").Visible = False
             dgvAutoMP.Columns("padre").Visible = False
-            dgvAutoMP.Columns("codpad").Visible = False
-            dgvAutoMP.Columns("cancel_vir").Visible = False
+            dgvAutoMP.Columns("codPad").Visible = False
+            dgvAutoMP.Columns("CANCEL_VIR").Visible = False
             dgvAutoMP.Columns("cmb_producto").Visible = False
-            dgvAutoMP.Columns("estado").Visible = False
-            dgvAutoMP.Columns("molde").Visible = False
+            dgvAutoMP.Columns("ESTADO").Visible = False
+            dgvAutoMP.Columns("MOLDE").Visible = False
             datCargados = 1
             ' With banderaSalidas 5, the order and product inputs are locked after the first load.
             ' The flag is reset so this happens only once.
@@ -466,7 +466,7 @@ Public Class FrmAmp04
 
                             ' Same switching as in ObtenerComponentes: molde, then ident, then
                             ' back to codpad. Later handlers expect codpad.
-                            cmbProductos.ValueMember = "molde"
+                            cmbProductos.ValueMember = "MOLDE"
                             Dim molde As String = ""
                             molde = Trim(cmbProductos.SelectedValue)
                             cmbProductos.ValueMember = "ident"
@@ -475,7 +475,7 @@ Public Class FrmAmp04
                             ' ident.
                             If identProducto = 0 Then identProducto = txtIdent.Text
 
-                            cmbProductos.ValueMember = "codpad"
+                            cmbProductos.ValueMember = "codPad"
                             Dim validar As Boolean = CBool(ICLSDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=44 and ctipodoc=102", "S"))
                             ' When this configuration flag is set, a product without molde cannot
                             ' be saved.

@@ -178,6 +178,9 @@ class Traductor
                 Edita(ii, o => $"CASE WHEN {Rinde(ii.Predicate, o)} THEN {Rinde(ii.ThenExpression, o)} ELSE {Rinde(ii.ElseExpression, o)} END"); break;
             case ConvertCall cc:
                 Edita(cc, o => Convierte(cc, o)); break;
+            // CAST to an integer type converts a string as SQL Server does ('' is 0)
+            case CastCall ca when Tipo(ca.DataType) is "integer" or "bigint" or "smallint":
+                Edita(ca, o => $"CAST(tsql.num(({Rinde(ca.Parameter, o)})::text) AS {Tipo(ca.DataType)})"); break;
             case TryConvertCall tc:
                 Edita(tc, o => $"CAST({Rinde(tc.Parameter, o)} AS {Tipo(tc.DataType)})"); break;
             case FunctionCall fc when fc.CallTarget == null:

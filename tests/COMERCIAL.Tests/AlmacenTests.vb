@@ -81,35 +81,48 @@ Public Class AlmacenTests
             frm.txtCodigoP.Text = ""
         End Using
     End Sub
-    ' FrmAmp04 Guardar (su BackgroundWorker2): la autorización marcada en el grid de la orden queda en
-    ' bautor de planea_produccion, renglón por renglón (serie 1).
+    ' Trabajo: FrmAmp04 Autorizar excedentes. La orden 9401 (liberada, seguimiento 21) se elige con
+    ' F3, luego su producto; se autoriza la primera materia prima y Guardar deja bautor en
+    ' planea_produccion, renglón por renglón (serie 1).
     <Fact>
     Public Sub AutorizacionDeExcedentesGuardaBautor()
         AbreEmpresaDemo()
         Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9401)
-        For Each renglon In {New Object() {"PT001", 1, 1}, New Object() {"MP001", 2, 2}, New Object() {"MP002", 3, 2}}
-            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, codigo, idprodu01, seccion, serie, totalprod, producir, salida_act, bautor, cancel_vir) " &
-                "VALUES (@p0, 'OP-000001', 'OP', '', @p1, @p2, @p3, 1, 10, 10, 0, 0, 0)", 9401, renglon(0), renglon(1), renglon(2))
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9401)
+        For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 3}, New Object() {"PT001", "MP002", 3, 3}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, serie, totalprod, producir, salida_act, bautor, cancel_vir, bcierrecos, molde) " &
+                "VALUES (@p0, '', 'OP', '', @p1, @p2, @p3, @p4, '1', 10, 10, 0, 0, 0, 0, '')", 9401, renglon(0), renglon(1), renglon(2), renglon(3))
         Next
-        Using frm As New COMERCIAL.FrmAmp04
-            ' Los renglones de la orden como los deja CargarTodosDatos (ident, bautor, tabla 1).
-            Dim datos As DataTable = Sql("SELECT ident, bautor, 1 AS tabla FROM planea_produccion WHERE orden = @p0 ORDER BY ident", 9401)
-            datos.Columns("bautor").ReadOnly = False
-            Dim orden As DataRow() = datos.Select("", "ident")
-            GetType(COMERCIAL.FrmAmp04).GetField("dtDatosProduccion", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, datos)
-            Dim hijos As DataTable = datos.Clone()
-            hijos.ImportRow(orden(1))
-            hijos.ImportRow(orden(2))
-            hijos.Rows(0)("bautor") = True
-            ' Sin Show: su Load carga la lista con STR(serie), que el SQL Server suplente no tiene.
-            frm.dgvAutoMP.BindingContext = New BindingContext
-            frm.dgvAutoMP.DataSource = hijos
-            Assert.Equal(2, frm.dgvAutoMP.RowCount)
-            GetType(COMERCIAL.FrmAmp04).GetField("identProducto", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, CInt(orden(0)("ident")))
-            Llama(frm, "GuardarModificaciones")
-        End Using
-        Dim dt = Sql("SELECT codigo, CAST(bautor AS int) FROM planea_produccion WHERE orden = @p0 ORDER BY ident", 9401)
-        Assert.Equal({"PT001|0", "MP001|1", "MP002|0"}, dt.Rows.Cast(Of DataRow).Select(Function(f) f(0).ToString.Trim & "|" & f(1).ToString).ToArray)
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9401, 21, 'OP', '')")
+        Dim avisos As New List(Of String), autorizada As String = ""
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp04
+                frm.Show()
+                Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstGuardar.Enabled)
+                Using EligeEnBusqueda("9401->OP", avisos)
+                    Llama(frm, "BtnOrden_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                frm.cmbProductos.SelectedIndex = -1
+                frm.cmbProductos.SelectedIndex = 0
+                Llama(frm, "cmbProductos_SelectionChangeCommitted", frm, EventArgs.Empty)
+                Assert.True(frm.dgvAutoMP.RowCount = 2, String.Join(" | ", avisos))
+                frm.dgvAutoMP.Item("bautor", 0).Value = True
+                autorizada = CStr(frm.dgvAutoMP.Item("codigo", 0).Value).Trim
+                ' El primer intento borra la clave (tiempo de autorización vencido); el segundo la toma.
+                frm.tstGuardar.PerformClick()
+                Assert.Equal("Contraseña incorrecta", frm.lblMensajes.Text)
+                frm.mskAcceso.Text = "admin"
+                frm.tstGuardar.PerformClick()
+                Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso frm.tstGuardar.Enabled)
+                Assert.Equal("Proceso terminado... Puede continuar", frm.lblMensajes.Text & String.Join(" | ", avisos))
+            End Using
+            Dim dt = Sql("SELECT codigo FROM planea_produccion WHERE orden = @p0 AND bautor = 1", 9401)
+            Assert.Equal({autorizada}, dt.Rows.Cast(Of DataRow).Select(Function(f) f(0).ToString.Trim).ToArray)
+        Finally
+            Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9401)
+            Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9401)
+        End Try
     End Sub
 
     ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y una materia prima que

@@ -125,6 +125,42 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
+    ' con folio vacío o con letras: la orden carga su producto terminado y la mezcla (sección 4).
+    <Fact>
+    Public Sub SustitucionDeMezclasCargaLaOrdenPorSuClave()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Try
+            For Each orden In {New Object() {9403, ""}, New Object() {9404, "OP01-000000001"}}
+                Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden(0))
+                Sql("DELETE FROM seguimiento WHERE cfolio=@p0", orden(0))
+                For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 4}}
+                    Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cantidad, salida_act, mrp) " &
+                        "VALUES (@p0, @p1, 'OP', '', @p2, @p3, @p4, @p4, @p5, 1, 5, 0, 0)", orden(0), orden(1), renglon(0), renglon(1), renglon(2), renglon(3))
+                Next
+                Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden(0))
+            Next
+            For Each clave In {"9403->OP", "9404OP01-000000001->OP"}
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
+                    frm.Show()
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
+                    frm.txtCProduccion.Text = clave
+                    Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = 1, clave & ": " & String.Join(" | ", avisos))
+                    Assert.Equal("MP001", CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
+                    ' Sin mezclas sustitutas en cat_sustitutos no hay nada que sustituir.
+                    frm.tstSustituir.PerformClick()
+                    Assert.Equal("No cuenta con mezclas sustitutas", frm.lblMensajes.Text)
+                End Using
+            Next
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Finally
+            Sql("DELETE FROM planea_produccion WHERE orden IN (9403, 9404)")
+            Sql("DELETE FROM seguimiento WHERE cfolio IN (9403, 9404)")
+        End Try
+    End Sub
+
     ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y una materia prima que
     ' tiene sustituto en cat_sustitutos; su clave lleva el tipo de documento de la orden (OP).
     Private Shared Sub SiembraOrdenSustitucion(orden As Integer)

@@ -227,8 +227,8 @@ Partial Class FrmAmp05
         Me.pnlBuscaProd.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.pnlBuscaProd.Controls.Add(Me.Panel4)
         Me.pnlBuscaProd.Controls.Add(Me.txtNombreP)
-        Me.pnlBuscaProd.Controls.Add(Me.Panel5)
         Me.pnlBuscaProd.Controls.Add(Me.cmdF3P)
+        Me.pnlBuscaProd.Controls.Add(Me.Panel5)
         Me.pnlBuscaProd.Controls.Add(Me.txtCodigoP)
         Me.pnlBuscaProd.Controls.Add(Me.Label21)
         Me.pnlBuscaProd.Location = New System.Drawing.Point(58, 92)

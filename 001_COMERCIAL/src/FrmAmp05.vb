@@ -55,7 +55,7 @@ Public Class FrmAmp05
                 sIdProd = FrmGen002_Busquedas.Gidentificador
 
 
-                If DgvPedidos.Rows.Count = 1 Then
+                If DgvPedidos.Rows.Count = 0 Then
                     Call agregarRenglon()
                     Call ubicarCelda(0, 0)
                 End If

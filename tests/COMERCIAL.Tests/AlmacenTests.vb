@@ -67,8 +67,13 @@ Public Class AlmacenTests
         Sql("DELETE FROM sustitucionmulti WHERE idprodp = @p0", 1)
         Using frm As New COMERCIAL.FrmAmp05
             frm.Show()
-            frm.txtCodigoP.Text = "PT001"
-            GetType(COMERCIAL.FrmAmp05).GetField("sIdProd", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, "1")
+            ' F3 elige el producto y deja el primer renglón para capturar.
+            Dim avisos As New List(Of String)
+            Using EligeEnBusqueda("PT001", avisos)
+                Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.True(frm.DgvPedidos.RowCount = 1, String.Join(" | ", avisos))
+            frm.DgvPedidos.Rows.Clear()
             frm.DgvPedidos.Rows.Add("MP001", "MATERIA PRIMA UNO", "2", "")
             frm.DgvPedidos.Rows.Add("MP002", "MATERIA PRIMA DOS", "3", "")
             frm.DgvPedidos.Rows.Add()

@@ -58,7 +58,7 @@ Partial Public Class FrmAlm06
             ElseIf rdbLibre.Checked Then
                 Dim sAllFolios As String = Nothing
                 For ie As Integer = 0 To dgvDestino.RowCount - 1
-                    sAllFolios &= "'" & TextoSql(dgvDestino(0, ie).Value.ToString.Trim) & "',"
+                    sAllFolios &= "'" & TextoSql(dgvDestino(1, ie).Value.ToString.Trim) & "',"
                 Next
                 ' This drops the trailing comma. With an empty destination grid the string is
                 ' still Nothing, Substring throws, and the Catch reports it.

@@ -68,9 +68,8 @@ Partial Public Class FrmAlm06
             Dim IN_ord As String = Nothing
             Dim i2 As Integer
             For i2 = 0 To dgvDestino.RowCount - 1 Step 1
-                ' Column 6 must hold the ordprod key in the same format the query builds, or the
-                ' order is not found.
-                IN_ord = IN_ord & "'" & dgvDestino(6, i2).Value.ToString.Trim.Replace("'", "''") & "',"
+                ' Column 1 holds the ordprod key in the same format the query builds.
+                IN_ord = IN_ord & "'" & dgvDestino(1, i2).Value.ToString.Trim.Replace("'", "''") & "',"
             Next
             ' Drops the trailing comma left by the loop.
             IN_ord = IN_ord.Substring(0, IN_ord.Length - 1)

@@ -115,7 +115,7 @@ Partial Public Class FrmAlm06
         UbicaCtl(rdbFecha, "rdbFecha", 0, 0, 90, 20, "Por fecha") : UbicaCtl(Panel31, "Panel31", 300, 50, 90, 20) : Panel31.Controls.Add(rdbFecha)
         UbicaCtl(rdbLibre, "rdbLibre", 0, 0, 90, 20, "Libre") : UbicaCtl(Panel32, "Panel32", 590, 50, 90, 20) : Panel32.Controls.Add(rdbLibre)
         UbicaCtl(Label13, "Label13", 8, 22, 45, 20, "Inicial") : UbicaCtl(cmbFolioInicio, "cmbFolioInicio", 55, 18, 215, 21)
-        UbicaCtl(Label19, "Label19", 8, 48, 45, 20, "Final") : UbicaCtl(cmbFolioFin, "cmbFolioFin", 55, 44, 215, 21)
+        UbicaCtl(Label19, "Label19", 8, 48, 45, 20, "Final") : UbicaCtl(cmbFolioFin, "cmbFolioFin", 55, 44, 215, 21) : cmbFolioFin.DisplayMember = "folio"
         grb01.Controls.AddRange(New Control() {Label13, cmbFolioInicio, Label19, cmbFolioFin})
         UbicaCtl(grb01, "grb01", 10, 72, 280, 75, "Folios")
         UbicaCtl(Label20, "Label20", 8, 22, 45, 20, "Inicial") : UbicaCtl(dtpFechaI, "dtpFechaI", 55, 18, 110, 20) : dtpFechaI.Format = DateTimePickerFormat.Short

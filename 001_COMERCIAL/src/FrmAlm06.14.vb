@@ -34,7 +34,8 @@ Partial Public Class FrmAlm06
     End Property
 
     ' dgvDistribucion: orden 0, código 1, materia prima 2, explosión/consumo 3, distribución 4,
-    ' almacén 5, ident 6, idprodu01 7 (en el orden de tsbAceptarMovEnl); DgvEntradas lee sus índices.
+    ' almacén 5, ident 6, idprodu01 7 (en el orden de tsbAceptarMovEnl); DgvEntradas lee sus índices
+    ' y la cantidad que sale es la distribución.
     Private ReadOnly Property corden As DataGridViewColumn
         Get
             Return cFolio
@@ -57,7 +58,7 @@ Partial Public Class FrmAlm06
     End Property
     Private ReadOnly Property cDesprod01 As DataGridViewColumn
         Get
-            Return cConsumos
+            Return DataGridViewTextBoxColumn8
         End Get
     End Property
     Private ReadOnly Property UsadoPM As DataGridViewColumn

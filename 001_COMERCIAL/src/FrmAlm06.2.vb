@@ -187,7 +187,7 @@ Partial Public Class FrmAlm06
 
                 ' The range panel is placed at a fixed position and raised above the other
                 ' controls.
-                PnlRango.Location = New System.Drawing.Point(336, 548)
+                PnlRango.Location = New System.Drawing.Point(180, 120)
                 PnlRango.BringToFront()
                 PnlRango.Visible = True
                 pnlMenu.Enabled = True
@@ -211,12 +211,9 @@ Partial Public Class FrmAlm06
         Cursor = Cursors.WaitCursor
         Try
 
-            Dim sValor As String = iclsDevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=3 AND ctipodoc=1000", "S").Trim
             Dim sFolioI As String = cmbFolioInicio.Text
-            ' Everything before the first occurrence of the separator stored in tblconceptostk
-            ' must be a number. If the separator is missing, IndexOf returns -1 and Substring
-            ' throws, which the Catch below reports.
-            sFolioI = sFolioI.Substring(0, sFolioI.IndexOf(sValor))
+            ' The order number is the leading digits of the folio text (orden + folio + '->' + tipodoc).
+            sFolioI = Val(sFolioI).ToString
             Dim dFolioI As Decimal
             If Not Decimal.TryParse(sFolioI, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, dFolioI) Then
                 Throw New FormatException("El folio inicial no es válido")

@@ -82,10 +82,10 @@ Partial Public Class FrmAlm06
                 cadMP.Merge(cadOP)
             ElseIf rdbLibre.Checked = True Then
                 Dim FolioLibre As String = Nothing
-                ' The loop stops before the grid's last row. Each value is quoted, with embedded
-                ' quotes doubled for the IN list.
-                For i As Integer = 0 To dgvDestino.RowCount - 2
-                    FolioLibre &= "'" & dgvDestino.Item(0, i).Value.ToString.Trim.Replace("'", "''") & "',"
+                ' Each chosen folio text (column 1) is quoted, with embedded quotes doubled for the
+                ' IN list.
+                For i As Integer = 0 To dgvDestino.RowCount - 1
+                    FolioLibre &= "'" & dgvDestino.Item(1, i).Value.ToString.Trim.Replace("'", "''") & "',"
                 Next
                 ' Drops the trailing comma. If no folios were listed, FolioLibre is still Nothing,
                 ' Substring throws, and the Catch reports it.

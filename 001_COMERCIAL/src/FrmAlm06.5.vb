@@ -26,12 +26,8 @@ Partial Public Class FrmAlm06
             If dgvMateriaPrima.RowCount > 0 Then
                 If totalDistribucion() > 0 Then
                     Dim allDocumentos As String = Nothing
-                    Dim docMatPrima As String
                     Dim folInicio As String
                     Dim folFin As String
-                    ' This is trimmed because it is matched with IndexOf against the folio combo
-                    ' text.
-                    docMatPrima = iclsDevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=3 AND ctipodoc=1000", "S").Trim
                     folInicio = cmbFolioInicio.Text
                     folFin = cmbFolioFin.Text
                     Dim dtsDatos As DataTable = Nothing
@@ -51,7 +47,7 @@ Partial Public Class FrmAlm06
                         ' Only rows with a positive quantity feed the product id list and the
                         ' totals grid. The third totals column starts at 0.
                         If CDbl(dgvMateriaPrima.Item(4, i).Value) > 0 Then
-                            allDocumentos += NumeroSql(dgvMateriaPrima.Item(3, i).Value.ToString) & ","
+                            allDocumentos += NumeroSql(dgvMateriaPrima.Item(5, i).Value.ToString) & ","
                             dgvTotales.Rows.Add(dgvMateriaPrima.Item(0, i).Value.ToString.Trim, dgvMateriaPrima.Item(1, i).Value.ToString.Trim, 0, dgvMateriaPrima.Item(4, i).Value.ToString.Trim, dgvMateriaPrima.Item(2, i).Value.ToString.Trim)
                         End If
                     Next
@@ -60,11 +56,9 @@ Partial Public Class FrmAlm06
                     ' message.
                     allDocumentos = allDocumentos.Substring(0, allDocumentos.Length - 1)
                     If rdbFolio.Checked Then
-                        ' The combo text holds the numeric folio followed by the document key.
-                        ' With text "125X" and key "X", Substring(0, 3) gives "125". If the key is
-                        ' not found, IndexOf returns -1 and Substring throws.
-                        folInicio = NumeroSql(folInicio.Substring(0, folInicio.IndexOf(docMatPrima)))
-                        folFin = NumeroSql(folFin.Substring(0, folFin.IndexOf(docMatPrima)))
+                        ' The combo text holds the order number first (orden + folio + "->" + tipodoc).
+                        folInicio = NumeroSql(Val(folInicio).ToString)
+                        folFin = NumeroSql(Val(folFin).ToString)
 
                         ' The AdminPAQ branch uses IIF and BETWEEN() syntax. The other branch uses
                         ' SQL Server CASE and BETWEEN.
@@ -119,7 +113,7 @@ Partial Public Class FrmAlm06
                         For i = 0 To dgvDestino.RowCount - 1
                             ' Each free-list key is quoted with embedded quotes doubled. The keys
                             ' are compared with the same ordprod expression built in the query.
-                            ordenCadena += "'" & TextoSql(dgvDestino.Item(0, i).Value.ToString.Trim) & "',"
+                            ordenCadena += "'" & TextoSql(dgvDestino.Item(1, i).Value.ToString.Trim) & "',"
                         Next
                         ' An empty destination list leaves ordenCadena as Nothing, so Substring
                         ' throws and the Catch reports it.

@@ -12,13 +12,13 @@ Partial Public Class FrmAlm06
     Private Sub sumatoria(ByVal sCodigo As String, ByVal dCantidad As Double)
         Dim nIndice As Integer = 0
 
-        ' The last two rows are never searched. Only the first row whose code matches is updated,
+        ' The new-row line is never searched. Only the first row whose code matches is updated,
         ' and an unmatched code changes nothing.
-        For nIndice = 0 To dgvTotales.RowCount - 3
-            If dgvTotales(1, nIndice).Value.ToString.Trim = sCodigo Then
-                ' The result is stored as formatted text, with no leading zero, so later reads
-                ' depend on CDbl parsing it back.
-                dgvTotales(3, nIndice).Value = FormatNumber(CDbl(dgvTotales(3, nIndice).Value) + dCantidad, iDecimalesUnidades, TriState.False, TriState.UseDefault, TriState.UseDefault)
+        For nIndice = 0 To dgvTotales.RowCount - 2
+            If dgvTotales(0, nIndice).Value.ToString.Trim = sCodigo Then
+                ' The result is stored as formatted text, so later reads depend on CDbl parsing it
+                ' back.
+                dgvTotales(2, nIndice).Value = FormatNumber(CDbl(dgvTotales(2, nIndice).Value) + dCantidad, iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
                 Exit For
             End If
         Next
@@ -30,26 +30,26 @@ Partial Public Class FrmAlm06
         Dim dDistribucion As Double = 0
         Dim sUnidad As String = Nothing
 
-        For nIndice = 0 To dgvDistribucion.RowCount - 2
+        For nIndice = 0 To dgvDistribucion.RowCount - 1
             'Calculo de la Distribucion
             dDistribucion = 0
             sUnidad = Nothing
             ' Unlike sumatoria, this scan covers all but the last row of the totals grid.
             For nIndice2 = 0 To dgvTotales.RowCount - 2
-                If dgvTotales(1, nIndice2).Value.ToString.Trim = dgvDistribucion(0, nIndice).Value.ToString.Trim Then
-                    ' The share is column 4 over column 2. For example, 50 / 200 = 0.25, so a
-                    ' distribution quantity of 40 gets 10. A zero in column 2 gives Infinity or
-                    ' NaN rather than an error.
-                    dDistribucion = CDbl(dgvTotales(4, nIndice2).Value) / CDbl(dgvTotales(2, nIndice2).Value)
-                    sUnidad = dgvTotales(5, nIndice2).Value.ToString.Trim
+                If dgvTotales(0, nIndice2).Value.ToString.Trim = dgvDistribucion(1, nIndice).Value.ToString.Trim Then
+                    ' The share is column 3 over column 2. For example, 50 / 200 = 0.25, so an
+                    ' explosion of 40 gets 10. A zero in column 2 gives Infinity or NaN rather
+                    ' than an error.
+                    dDistribucion = CDbl(dgvTotales(3, nIndice2).Value) / CDbl(dgvTotales(2, nIndice2).Value)
+                    sUnidad = dgvTotales(4, nIndice2).Value.ToString.Trim
                     Exit For
                 End If
             Next
 
             'Asignacion de la Distribucion
-            dgvDistribucion(3, nIndice).Value = FormatNumber(dgvDistribucion(2, nIndice).Value * dDistribucion, iDecimalesUnidades, TriState.False, TriState.UseDefault, TriState.UseDefault)
-            ' If no code matches, the row gets 0 and an empty unit.
-            dgvDistribucion(4, nIndice).Value = sUnidad
+            dgvDistribucion(4, nIndice).Value = FormatNumber(dgvDistribucion(3, nIndice).Value * dDistribucion, iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
+            ' If no code matches, the row gets 0 and an empty warehouse.
+            dgvDistribucion(5, nIndice).Value = sUnidad
         Next
     End Sub
 

@@ -299,7 +299,8 @@ Public Class AlmacenTests
     End Function
 
     ' Trabajo: FrmAlm06 Guardar. El renglón de distribución que deja Aceptar (orden, materia prima,
-    ' explosión, almacén, ident, idprodu01) se asienta en el SDK como salida del concepto 2.
+    ' explosión, distribución, almacén, ident, idprodu01) asienta la distribución en el SDK como
+    ' salida del concepto 2.
     <Fact>
     Public Sub DistribucionDeSalidasAsientaLaSalidaDeLaOrden()
         AbreEmpresaDemo()
@@ -316,7 +317,7 @@ Public Class AlmacenTests
                 Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
                     frm.Show()
                     frm.txtCodConcep.Text = "2"
-                    frm.dgvDistribucion.Rows.Add("9470->OP", "MP001", "MATERIA PRIMA UNO", "10", "", "1", ident.ToString, "2")
+                    frm.dgvDistribucion.Rows.Add("9470->OP", "MP001", "MATERIA PRIMA UNO", "12", "10", "1", ident.ToString, "2")
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
                 End Using
@@ -325,6 +326,8 @@ Public Class AlmacenTests
                 Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
                 Assert.Equal("2|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
+                ' actualizaPlaneacion suma la salida al renglón de la orden.
+                Assert.Equal(10D, CDec(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
                 Dim tran = Sql("SELECT D.tipomov, M.codprod, CAST(M.unidades AS int) FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
                 Assert.Equal("Salida|MP001|10", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
             End Sub)

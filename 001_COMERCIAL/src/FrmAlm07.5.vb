@@ -8,7 +8,7 @@ Partial Public Class FrmAlm07
     Private Sub tsbAceptarMovEnl_Click(sender As Object, e As EventArgs) Handles tsbAceptarMovEnl.Click
         ValidaTimeOutSistema()
         Try
-            If dgvMateriaPrima.RowCount > 1 Then
+            If dgvMateriaPrima.RowCount > 0 Then
                 If totalDistribucion() > 0 Then
                     Dim idsdvc As String = Nothing
                     Dim ordenesP As String = Nothing
@@ -20,7 +20,7 @@ Partial Public Class FrmAlm07
                     ' clicks from adding duplicate rows.
                     dgvTotales.Rows.Clear()
                     'Recorrer Dgv para obtener los productos
-                    For fila As Integer = 0 To dgvMateriaPrima.RowCount - 2
+                    For fila As Integer = 0 To dgvMateriaPrima.RowCount - 1
                         ' CDbl uses the current culture. A blank or non-numeric quantity throws
                         ' and ends the whole operation in the Catch.
                         If CDbl(dgvMateriaPrima.Item("cantidadMP", fila).Value) > 0 Then
@@ -83,7 +83,7 @@ Partial Public Class FrmAlm07
                         existeProd = iclsDevuelveDts.DevuelveValor("salida_act as entrada", "planea_produccion", "WHERE ident=" & dtCapa(fila).Item("ident").ToString.Trim, "I")
 
                         If existeProd > 0 Then
-                            For col As Integer = 1 To dgvMateriaPrima.RowCount - 1
+                            For col As Integer = 0 To dgvMateriaPrima.RowCount - 1
                                 If CDbl(dgvMateriaPrima.Item("cantidadMP", col).Value) > 0 And dgvMateriaPrima.Item("codigoMP", col).Value = dtCapa(fila).Item("ccodigoproducto").ToString.Trim Then
 
                                     'consulta de sql para obtener el tipo de control del producto

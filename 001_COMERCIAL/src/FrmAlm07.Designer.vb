@@ -337,12 +337,12 @@ Partial Class FrmAlm07
         ' 
         ' grb03
         ' 
-        grb03.Controls.Add(dgvDestino)
-        grb03.Controls.Add(dgvFuente)
         grb03.Controls.Add(btnRegresaTodo)
         grb03.Controls.Add(btnRegresaUno)
         grb03.Controls.Add(btnAgregaTodo)
         grb03.Controls.Add(btnAgregaUno)
+        grb03.Controls.Add(dgvDestino)
+        grb03.Controls.Add(dgvFuente)
         grb03.Location = New Point(3, 411)
         grb03.Name = "grb03"
         grb03.Size = New Size(730, 172)

@@ -370,9 +370,11 @@ Public Class AlmacenTests
                     Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
                     producto = CStr(frm.dgvMateriaPrima.Item("codigoMP", 0).Value)
+                    ' Las dos cantidades capturadas (4 y 3) pasan a la distribución.
                     frm.dgvMateriaPrima.Item("cantidadMP", 0).Value = "4"
+                    frm.dgvMateriaPrima.Item("cantidadMP", 1).Value = "3"
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-                    Assert.True(frm.dgvDistribucion.RowCount = 1, String.Join(" | ", avisos))
+                    Assert.True(frm.dgvDistribucion.RowCount = 2, frm.dgvDistribucion.RowCount & ": " & String.Join(" | ", avisos))
                     Assert.Equal(4D, CDec(frm.dgvDistribucion.Item("cantidadProMP", 0).Value))
                     frm.txtCodConcep.Text = "1"
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
@@ -380,8 +382,11 @@ Public Class AlmacenTests
                 End Sub)
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
-                Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
+                Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
                 Assert.Equal("1|" & producto & "|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                ' actualizaPlaneacion resta lo devuelto de la salida de cada materia prima.
+                Dim plan = Sql("SELECT CAST(salida_act AS int) FROM planea_produccion WHERE orden=9471 AND seccion=3 ORDER BY ident")
+                Assert.Equal({6, 7}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)
                 Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
                 Assert.Equal("Entrada|" & producto, String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
             End Sub)

@@ -475,9 +475,9 @@ Partial Class FrmAlm03
         Me.cmbTipo.DisplayMember = "Cnombrem01"
         Me.cmbTipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTipo.FormattingEnabled = True
-        Me.cmbTipo.Location = New System.Drawing.Point(-156231, -7287)
+        Me.cmbTipo.Location = New System.Drawing.Point(680, 110)
         Me.cmbTipo.Name = "cmbTipo"
-        Me.cmbTipo.Size = New System.Drawing.Size(-4198, -4686)
+        Me.cmbTipo.Size = New System.Drawing.Size(225, 21)
         Me.cmbTipo.TabIndex = 0
         Me.cmbTipo.ValueMember = "Cidmoneda"
         '

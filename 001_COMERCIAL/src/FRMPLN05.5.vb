@@ -132,13 +132,6 @@ Partial Public Class FRMPLN05
         Next
     End Sub
 
-    Private Sub dgvDetalles_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDetalles.CellClick
-        If e.RowIndex < 0 OrElse e.ColumnIndex <> dgvDetalles.Columns("Agregar").Index Then Exit Sub
-        If Not dgvDetalles.Rows(e.RowIndex).Cells(e.ColumnIndex).ReadOnly Then
-            dgvDetalles.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Not estadoCheck(e.RowIndex)
-        End If
-    End Sub
-
     Private Sub dgvDetalles_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) Handles dgvDetalles.CurrentCellDirtyStateChanged
         If dgvDetalles.IsCurrentCellDirty Then dgvDetalles.CommitEdit(DataGridViewDataErrorContexts.Commit)
     End Sub

@@ -179,13 +179,13 @@ Partial Class FRMPLN05
         Me.dgvAgrupado.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle12
         Me.dgvAgrupado.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.dgvAgrupado.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ÀrdenesAgrupadas, Me.CodigoAgrupado, Me.NombreAgrupado, Me.UnidadesAgrupadas, Me.ClientesAgrupados})
-        Me.dgvAgrupado.Location = New System.Drawing.Point(554, 3)
+        Me.dgvAgrupado.Location = New System.Drawing.Point(554, 45)
         Me.dgvAgrupado.MultiSelect = False
         Me.dgvAgrupado.Name = "dgvAgrupado"
         Me.dgvAgrupado.ReadOnly = True
         Me.dgvAgrupado.RowHeadersVisible = False
         Me.dgvAgrupado.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvAgrupado.Size = New System.Drawing.Size(709, 145)
+        Me.dgvAgrupado.Size = New System.Drawing.Size(709, 115)
         Me.dgvAgrupado.StandardTab = True
         Me.dgvAgrupado.TabIndex = 1
         '

@@ -264,7 +264,7 @@ Public Class PlaneacionTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9550")
     End Sub
 
-    ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo, marcar la partida de PT001 de los
+    ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo, marcar con un clic la partida de PT001 de los
     ' pedidos 9628 (3 piezas) y 9629 (4): una fila agrupada de 7 con su componente; Aceptar los
     ' agrupa en la orden 9628 (movdestino de sus renglones del plan).
     <Fact>
@@ -290,7 +290,9 @@ Public Class PlaneacionTests
             For Each folio As String In {"9628", "9629"}
                 pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio).Cells(0)
                 Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
+                ' el clic del usuario: la casilla se marca sola y luego llega el CellClick de la rejilla
                 detalles.Rows(0).Cells("Agregar").Value = True
+                Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, 0))
             Next
             Dim agrupado As DataGridView = CType(Campo(frm, "dgvAgrupado"), DataGridView)
             Dim componentes As DataGridView = CType(Campo(frm, "dgvComponentes"), DataGridView)

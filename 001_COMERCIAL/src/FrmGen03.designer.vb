@@ -97,17 +97,17 @@ Partial Class FrmGen03
         Me.pnlBuscaProd.Controls.Add(Me.cmdF3P)
         Me.pnlBuscaProd.Controls.Add(Me.txtCodigoP)
         Me.pnlBuscaProd.Controls.Add(Me.Label21)
-        Me.pnlBuscaProd.Location = New System.Drawing.Point(687, 24)
+        Me.pnlBuscaProd.Location = New System.Drawing.Point(8, 75)
         Me.pnlBuscaProd.Name = "pnlBuscaProd"
-        Me.pnlBuscaProd.Size = New System.Drawing.Size(212, 29)
+        Me.pnlBuscaProd.Size = New System.Drawing.Size(749, 29)
         Me.pnlBuscaProd.TabIndex = 298
         '
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(-33786, -60)
+        Me.Panel4.Location = New System.Drawing.Point(285, 25)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(257568, 26587)
+        Me.Panel4.Size = New System.Drawing.Size(200, 1)
         Me.Panel4.TabIndex = 49
         '
         'txtNombreP
@@ -115,7 +115,7 @@ Partial Class FrmGen03
         Me.txtNombreP.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtNombreP.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNombreP.Enabled = False
-        Me.txtNombreP.Location = New System.Drawing.Point(730714, 47)
+        Me.txtNombreP.Location = New System.Drawing.Point(285, 7)
         Me.txtNombreP.Name = "txtNombreP"
         Me.txtNombreP.Size = New System.Drawing.Size(200, 17)
         Me.txtNombreP.TabIndex = 4
@@ -123,9 +123,9 @@ Partial Class FrmGen03
         'Panel5
         '
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel5.Location = New System.Drawing.Point(-42863, -60)
+        Me.Panel5.Location = New System.Drawing.Point(60, 25)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(257568, 26587)
+        Me.Panel5.Size = New System.Drawing.Size(100, 1)
         Me.Panel5.TabIndex = 1
         '
         'Label2
@@ -133,7 +133,7 @@ Partial Class FrmGen03
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label2.Location = New System.Drawing.Point(9, 7)
+        Me.Label2.Location = New System.Drawing.Point(230, 7)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(45, 14)
         Me.Label2.TabIndex = 7
@@ -146,9 +146,9 @@ Partial Class FrmGen03
         Me.cmdF3P.ForeColor = System.Drawing.SystemColors.WindowText
         Me.cmdF3P.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.cmdF3P.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.cmdF3P.Location = New System.Drawing.Point(-471900, -570)
+        Me.cmdF3P.Location = New System.Drawing.Point(168, 2)
         Me.cmdF3P.Name = "cmdF3P"
-        Me.cmdF3P.Size = New System.Drawing.Size(179328, 30080)
+        Me.cmdF3P.Size = New System.Drawing.Size(46, 24)
         Me.cmdF3P.TabIndex = 2
         Me.cmdF3P.Text = "F3"
         Me.cmdF3P.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -159,7 +159,7 @@ Partial Class FrmGen03
         Me.txtCodigoP.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCodigoP.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodigoP.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCodigoP.Location = New System.Drawing.Point(276088, -768)
+        Me.txtCodigoP.Location = New System.Drawing.Point(60, 7)
         Me.txtCodigoP.Name = "txtCodigoP"
         Me.txtCodigoP.Size = New System.Drawing.Size(100, 19)
         Me.txtCodigoP.TabIndex = 1
@@ -169,7 +169,7 @@ Partial Class FrmGen03
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label21.Location = New System.Drawing.Point(-192, -86)
+        Me.Label21.Location = New System.Drawing.Point(5, 7)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(49, 14)
         Me.Label21.TabIndex = 0
@@ -186,7 +186,7 @@ Partial Class FrmGen03
         Me.GrdLotesP.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
         Me.GrdLotesP.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.GrdLotesP.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.gdrLote, Me.gdrAsignacion, Me.gdrExistencias, Me.Cidconce01, Me.ciddocum01, Me.cidmovim01, Me.cidmovto02, Me.cidprodu01, Me.cnombrep01, Me.ccodigop01, Me.cfecha, Me.cseriedo01, Me.cfolio, Me.cnombrec01, Me.cidalmacen, Me.cmovtooc01, Me.cidmovto01, Me.cafectae01, Me.ciddocum02, Me.ccodigoc01})
-        Me.GrdLotesP.Location = New System.Drawing.Point(770283, -201)
+        Me.GrdLotesP.Location = New System.Drawing.Point(8, 180)
         Me.GrdLotesP.Name = "GrdLotesP"
         Me.GrdLotesP.ReadOnly = True
         Me.GrdLotesP.RowHeadersVisible = False
@@ -366,9 +366,9 @@ Partial Class FrmGen03
         'Panel6
         '
         Me.Panel6.Controls.Add(Me.ToolStrip1)
-        Me.Panel6.Location = New System.Drawing.Point(383283, 0)
+        Me.Panel6.Location = New System.Drawing.Point(0, 0)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(65347, 12)
+        Me.Panel6.Size = New System.Drawing.Size(1012, 36)
         Me.Panel6.TabIndex = 48
         '
         'ToolStrip1
@@ -383,7 +383,7 @@ Partial Class FrmGen03
         Me.ToolStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.StackWithOverflow
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 5)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Size = New System.Drawing.Size(655441, 31)
+        Me.ToolStrip1.Size = New System.Drawing.Size(1012, 31)
         Me.ToolStrip1.TabIndex = 1
         Me.ToolStrip1.TabStop = True
         Me.ToolStrip1.Text = "ToolStrip1"
@@ -400,7 +400,7 @@ Partial Class FrmGen03
         'txtETotal
         '
         Me.txtETotal.Enabled = False
-        Me.txtETotal.Location = New System.Drawing.Point(978572, 562)
+        Me.txtETotal.Location = New System.Drawing.Point(130, 452)
         Me.txtETotal.Name = "txtETotal"
         Me.txtETotal.Size = New System.Drawing.Size(115, 19)
         Me.txtETotal.TabIndex = 300
@@ -410,7 +410,7 @@ Partial Class FrmGen03
         'txtELote
         '
         Me.txtELote.Enabled = False
-        Me.txtELote.Location = New System.Drawing.Point(716447, -522)
+        Me.txtELote.Location = New System.Drawing.Point(130, 425)
         Me.txtELote.Name = "txtELote"
         Me.txtELote.Size = New System.Drawing.Size(115, 19)
         Me.txtELote.TabIndex = 299
@@ -419,7 +419,7 @@ Partial Class FrmGen03
         'lbllote
         '
         Me.lbllote.AutoSize = True
-        Me.lbllote.Location = New System.Drawing.Point(618199, -765)
+        Me.lbllote.Location = New System.Drawing.Point(8, 428)
         Me.lbllote.Name = "lbllote"
         Me.lbllote.Size = New System.Drawing.Size(108, 14)
         Me.lbllote.TabIndex = 298
@@ -430,7 +430,7 @@ Partial Class FrmGen03
         Me.lbltotal.AutoSize = True
         Me.lbltotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbltotal.ForeColor = System.Drawing.Color.Red
-        Me.lbltotal.Location = New System.Drawing.Point(768220, 411)
+        Me.lbltotal.Location = New System.Drawing.Point(8, 455)
         Me.lbltotal.Name = "lbltotal"
         Me.lbltotal.Size = New System.Drawing.Size(94, 15)
         Me.lbltotal.TabIndex = 301
@@ -440,26 +440,26 @@ Partial Class FrmGen03
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(-138707, 378)
+        Me.Panel1.Location = New System.Drawing.Point(8, 419)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(256528, 25923)
+        Me.Panel1.Size = New System.Drawing.Size(585, 1)
         Me.Panel1.TabIndex = 351
         '
         'Panel2
         '
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Location = New System.Drawing.Point(-447534, 574)
+        Me.Panel2.Location = New System.Drawing.Point(8, 480)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(1686968, 4694)
+        Me.Panel2.Size = New System.Drawing.Size(585, 1)
         Me.Panel2.TabIndex = 192
         '
         'Panel9
         '
         Me.Panel9.BackColor = System.Drawing.SystemColors.ControlLight
         Me.Panel9.Controls.Add(Me.Label3)
-        Me.Panel9.Location = New System.Drawing.Point(1404262, -4872)
+        Me.Panel9.Location = New System.Drawing.Point(8, 110)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(256513, 581)
+        Me.Panel9.Size = New System.Drawing.Size(300, 60)
         Me.Panel9.TabIndex = 496
         '
         'Label3
@@ -475,16 +475,16 @@ Partial Class FrmGen03
         'Panel3
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Location = New System.Drawing.Point(-247848, 24)
+        Me.Panel3.Location = New System.Drawing.Point(8, 174)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(257924, 1)
+        Me.Panel3.Size = New System.Drawing.Size(585, 1)
         Me.Panel3.TabIndex = 498
         '
         'lblLoteB
         '
         Me.lblLoteB.AutoSize = True
         Me.lblLoteB.BackColor = System.Drawing.SystemColors.ControlLight
-        Me.lblLoteB.Location = New System.Drawing.Point(601601, -90)
+        Me.lblLoteB.Location = New System.Drawing.Point(16, 142)
         Me.lblLoteB.Name = "lblLoteB"
         Me.lblLoteB.Size = New System.Drawing.Size(108, 14)
         Me.lblLoteB.TabIndex = 499
@@ -495,7 +495,7 @@ Partial Class FrmGen03
         Me.txtLote.BackColor = System.Drawing.SystemColors.ControlLight
         Me.txtLote.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtLote.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtLote.Location = New System.Drawing.Point(422361, -96)
+        Me.txtLote.Location = New System.Drawing.Point(130, 142)
         Me.txtLote.Name = "txtLote"
         Me.txtLote.Size = New System.Drawing.Size(100, 19)
         Me.txtLote.TabIndex = 500
@@ -503,9 +503,9 @@ Partial Class FrmGen03
         'Panel8
         '
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(-61767, -120)
+        Me.Panel8.Location = New System.Drawing.Point(130, 161)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(655615, 42827)
+        Me.Panel8.Size = New System.Drawing.Size(100, 1)
         Me.Panel8.TabIndex = 501
         '
         'pnlMsg
@@ -515,9 +515,9 @@ Partial Class FrmGen03
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.pnlMsg.Controls.Add(Me.Mensajes)
         Me.pnlMsg.Controls.Add(Me.Mensaje)
-        Me.pnlMsg.Location = New System.Drawing.Point(565, 36)
+        Me.pnlMsg.Location = New System.Drawing.Point(600, 425)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(666958, 29)
+        Me.pnlMsg.Size = New System.Drawing.Size(400, 29)
         Me.pnlMsg.TabIndex = 554
         '
         'Mensajes
@@ -550,7 +550,7 @@ Partial Class FrmGen03
         Me.EncProducto.Controls.Add(Me.Label1)
         Me.EncProducto.Controls.Add(Me.chkLote0)
         Me.EncProducto.Controls.Add(Me.txtIdProd)
-        Me.EncProducto.Location = New System.Drawing.Point(8, 7)
+        Me.EncProducto.Location = New System.Drawing.Point(8, 40)
         Me.EncProducto.Name = "EncProducto"
         Me.EncProducto.Size = New System.Drawing.Size(749, 29)
         Me.EncProducto.TabIndex = 555
@@ -559,7 +559,7 @@ Partial Class FrmGen03
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Location = New System.Drawing.Point(-46, 8)
+        Me.Label1.Location = New System.Drawing.Point(5, 8)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(54, 14)
         Me.Label1.TabIndex = 0

@@ -15,7 +15,7 @@ Public Class FrmGen03
         Call ICLSConfiguraControl.InicializaForm(Me, "Consulta de lotes de producción.")
     End Sub
     Private Sub txtCodigoP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoP.KeyPress
-        Call ICLSLlenaControl.Letras(e, txtCodigoP, 0)
+        Call ICLSLlenaControl.Letras(e, txtCodigoP, 30)
     End Sub
     Private Sub txtCodigoP_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoP.GotFocus
         ' Clears the grid when the code box gets focus, so lots from the previous product are not

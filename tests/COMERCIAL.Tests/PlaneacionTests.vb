@@ -406,4 +406,35 @@ Public Class PlaneacionTests
         Sql("DELETE FROM tblgextras WHERE codgtoext='SRV9600'")
         BorraOrden(9600)
     End Sub
+
+    ' Trabajo: consulta de lotes de producción (FrmGen03): código PT001 y Tab; luego un lote específico.
+    <Fact>
+    Public Sub ConsultaDeLotesMuestraLasExistenciasPorLote()
+        AbreEmpresaDemo()
+        BorraLotes()
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CFOLIO, CFECHA, CRAZONSOCIAL, CCANCELADO) VALUES (9660, 32, 1, 9660, @p0, 'ENTRADA LOTES', 0)", New Date(2030, 1, 10))
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES, CIDALMACEN, CAFECTAEXISTENCIA, CTEXTOEXTRA2, CMOVTOOCULTO) VALUES (9660, 9660, 1, 12, 1, 1, '9660-1', 0), (9661, 9660, 1, 8, 1, 1, '9660-2', 0)")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmGen03
+            frm.Show()
+            Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker)
+            Dim grid As DataGridView = CType(Campo(frm, "GrdLotesP"), DataGridView)
+            CType(Campo(frm, "txtCodigoP"), TextBox).Text = "PT001"
+            Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
+            Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count > 0)
+            Assert.Equal({"9660-1", "9660-2"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).ToArray)
+            Assert.Equal("20.000", CType(Campo(frm, "txtELote"), TextBox).Text)
+            CType(Campo(frm, "txtLote"), TextBox).Text = "9660-2"
+            Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
+            Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count = 1)
+            Assert.Equal("8.000", CType(Campo(frm, "txtELote"), TextBox).Text)
+            Assert.Empty(avisos)
+        End Using
+        BorraLotes()
+    End Sub
+
+    Private Shared Sub BorraLotes()
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9660, 9661)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9660")
+    End Sub
 End Class

@@ -138,7 +138,7 @@ Partial Public Class FrmApt01
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             sRutaSistema = Mid(sBaseDatos, 6, sBaseDatos.LastIndexOf("\"))
         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-            sRutaSistema = "VelrilorWAdmin"
+            sRutaSistema = "CompacWAdmin"
         Else
             sRutaSistema = OdbConnection.sBaseDatos
         End If

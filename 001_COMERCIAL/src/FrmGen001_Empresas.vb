@@ -173,8 +173,8 @@ Public Class FrmGen001_Empresas
             ' Connects to the chosen company before its tables are generated.
             OdbConnection.CreaConnection(BaseDatos, OdbConnection.sTipoSistema)
 
-            ' Keeps characters 13 to 51 of the current caption and appends the company name.
-            FrmPrincipal.Text = Mid(FrmPrincipal.Text, 13, 39) & " " & RutaEmpre
+            ' The caption is the product's name and the company's, the same each time a company is opened.
+            FrmPrincipal.Text = "PRODUCCION " & RutaEmpre
             FrmPrincipal.PNomEmpresa = RutaEmpre
             FrmPrincipal.PRutaEmpresa = BaseDatos
             FrmPrincipal.PIdEmpresa = IdEmpre

@@ -73,7 +73,7 @@ Public Class FrmGen15
             Dim sInstancia As String = Me.txtIP.Text & "\" & Me.cmbInstancia.Text
             Dim sUsuario As String = Me.txtUsuario.Text
             Dim sPassword As String = Me.bde.Text
-            Dim iDB As String = "VelrilorWAdmin"
+            Dim iDB As String = "CompacWAdmin"
             Dim Constructor As New SqlClient.SqlConnectionStringBuilder
             Constructor.DataSource = sInstancia
             Constructor.InitialCatalog = iDB

@@ -77,7 +77,7 @@ Partial Public Class FrmPln02
         If sTipoSistema = "AdminPAQ" Then
             NomEmpHiloVac = Mid(Ruta, bmmibyune.klwsjprpb(-1491481977), Ruta.LastIndexOf("\"))
         Else
-            NomEmpHiloVac = "VelrilorWAdmin"
+            NomEmpHiloVac = "CompacWAdmin"
         End If
         CreaConnection(NomEmpHiloVac, sTipoSistema)
         If Not Strings.Trim(ICLSDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" & FrmPrincipal.Susuario, "S")) = sUsuario Then

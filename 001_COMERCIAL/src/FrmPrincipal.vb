@@ -128,7 +128,7 @@ Public Class FrmPrincipal
 
     ''' <summary>
     ''' Secuencia de inicio: tipo de sistema (FrmGen18 la primera vez), servidor SQL (FrmGen15 la
-    ''' primera vez, en los tipos SQL), acceso del usuario (FrmAcceso), empresa (FrmGen001_Empresas,
+    ''' primera vez, en los tipos SQL), licencia (en AdminPAQ), acceso del usuario (FrmAcceso), empresa (FrmGen001_Empresas,
     ''' que crea sus tablas) y el menú por los permisos del usuario. False si el usuario sale.
     ''' </summary>
     Friend Function IniciaSesion() As Boolean
@@ -139,6 +139,8 @@ Public Class FrmPrincipal
             OdbConnection.sTipoSistema = iRegistroAdminPaq.set_TipoSystem()
         End If
         If OdbConnection.sTipoSistema = "" Then Return False
+        ' En AdminPAQ el inicio pasa por la licencia (Librerias.SL, que lee el registro de AdminPAQ) antes del acceso.
+        If OdbConnection.sTipoSistema = "AdminPAQ" AndAlso Not rush.Verificar(New Librerias.Modulos) Then Return False
 
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
             If iRegistroAdminPaq.get_informacion_Produccion() = 0 Then

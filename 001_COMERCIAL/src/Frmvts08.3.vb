@@ -34,7 +34,7 @@ Partial Public Class FrmVts08
             sRutaProceso = Mid(sRutaEmpresa, 14, sRutaEmpresa.LastIndexOf("\"))
         Else
             If sTipoSistema = "LORLEREL I COMERCIAL" Then
-                sRutaProceso = "VelrilorWAdmin"
+                sRutaProceso = "CompacWAdmin"
             Else
                 sRutaProceso = sRutaEmpresa
             End If

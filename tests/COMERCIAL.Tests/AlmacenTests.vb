@@ -171,14 +171,14 @@ Public Class AlmacenTests
         Next
         Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P94', 'PROCESO 94', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9440, '1,2', 1005), (9440, '2,1', 1006)")
-        Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (46, 101, 0, 0), (81, 106, 0, 0), (42, 102, 0, 1), (44, 102, 0, 0)")
+        Sql("UPDATE tblconfiguraciontk SET valor=1 WHERE ident=42 AND ctipodoc=102")
     End Sub
 
     Private Shared Sub BorraOrdenAutomatica()
         Sql("DELETE FROM planea_produccion WHERE orden=9440 AND tipodoc='OP'")
         Sql("DELETE FROM procesos WHERE clave='P94'")
         Sql("DELETE FROM tblconceptostk WHERE ident=9440")
-        Sql("DELETE FROM tblconfiguraciontk WHERE (ident=46 AND ctipodoc=101) OR (ident=81 AND ctipodoc=106) OR (ident=42 AND ctipodoc=102) OR (ident=44 AND ctipodoc=102)")
+        Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ident=42 AND ctipodoc=102")
     End Sub
 
 

@@ -5,8 +5,7 @@ Imports System.Reflection
 Module Comun
     Sub AbreEmpresaDemo()
         OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        ' El puerto del suplente, si no es el 1433 (SQLSERVER_PUERTO, como en stubs/sqlserver/start.sh).
-        OdbConnection.sInstancia = "127.0.0.1" & If(Environ("SQLSERVER_PUERTO") = "", "", "," & Environ("SQLSERVER_PUERTO"))
+        OdbConnection.sInstancia = InstanciaSuplente()
         OdbConnection.sUsuario = "sa"
         OdbConnection.sPassword = "sa"
         OdbConnection.sBaseDatos = "adEmpresaDemo"
@@ -17,9 +16,16 @@ Module Comun
         Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.SNomusuario = "ADMINISTRADOR"
         Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
         OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        ' Como al abrir la empresa: las filas pendientes de tblActualiza (permisos, configuración por omisión).
+        Call New ClsGeneraTablas().verifica_datos("General")
         ' Cada prueba empieza con una búsqueda F3 nueva (la instancia por omisión de la prueba anterior queda cerrada).
         Global.COMERCIAL.My.MyProject.Forms.FrmGen002_Busquedas = Nothing
     End Sub
+
+    ' El SQL Server suplente en 127.0.0.1, con su puerto si no es el 1433 (SQLSERVER_PUERTO, como en stubs/sqlserver/start.sh).
+    Function InstanciaSuplente() As String
+        Return "127.0.0.1" & If(Environ("SQLSERVER_PUERTO") = "", "", "," & Environ("SQLSERVER_PUERTO"))
+    End Function
 
     ' Espera (con los mensajes de las formas corriendo) a que se cumpla la condición, hasta 30 s.
     Sub Espera(listo As Func(Of Boolean))

@@ -416,7 +416,8 @@ Public Class CostosTests
         SiembraProducto(9750, "MP9750", "MATERIA CLASIFICADA")
         Sql("UPDATE admProductos SET CIDVALORCLASIFICACION4 = 9751 WHERE CIDPRODUCTO = 9750")
         Sql("INSERT INTO admClasificacionesValores (CIDVALORCLASIFICACION, CIDCLASIFICACION, CCODIGOVALORCLASIFICACION, CVALORCLASIFICACION) VALUES (9751, 28, 'CL9751', 'CLASIF 9751')")
-        Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, ctipodoc) VALUES (71, 3, 'nivel', 102), (72, 99, 'MP-9751-2_', 102)")
+        Sql("UPDATE tblconfiguraciontk SET valor=3, descrip='nivel' WHERE ident=71 AND ctipodoc=102")
+        Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='MP-9751-2_' WHERE ident=72 AND ctipodoc=102")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CPRECIOCAPTURADO, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (9750, 9750, 34, 9750, 10, 5, 1, 1, @p0), (9751, 9751, 19, 9750, 30, 8, 1, 1, @p1)", New Date(2030, 2, 15), New Date(2030, 3, 10))
         Dim avisos As New List(Of String)
         Dim cultura As Globalization.CultureInfo = Globalization.CultureInfo.DefaultThreadCurrentCulture
@@ -449,7 +450,7 @@ Public Class CostosTests
     Private Shared Sub BorraCostoClasif()
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9750, 9751)")
         Sql("DELETE FROM tblcostoclasif WHERE idproducto = 9750")
-        Sql("DELETE FROM tblconfiguraciontk WHERE ident IN (71, 72) AND ctipodoc = 102")
+        Sql("UPDATE tblconfiguraciontk SET valor=0, descrip='' WHERE ident IN (71, 72) AND ctipodoc = 102")
         Sql("DELETE FROM admClasificacionesValores WHERE CIDVALORCLASIFICACION = 9751")
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9750")
     End Sub

@@ -224,8 +224,7 @@ Public Class DestajoTests
         ' Sin semanas del año en curso la forma no carga los rangos.
         Dim sinSemana As Boolean = Sql("SELECT id FROM tblcalendario WHERE anio=@p0", Now.Year).Rows.Count = 0
         If sinSemana Then Sql("INSERT INTO tblcalendario (id, numsemana, diaini, diafin, anio) VALUES (9868, 1, @p0, @p1, @p2)", New Date(Now.Year, 1, 1), New Date(Now.Year, 1, 7), Now.Year)
-        Dim sinFactor As Boolean = Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=662 AND ident=70").Rows.Count = 0
-        If sinFactor Then Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (70,20,'MUESTRA',0,662)")
+        Sql("UPDATE tblconfiguraciontk SET valor=20 WHERE ctipodoc=662 AND ident=70")
         OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Dim antes As Date = Now
         Dim avisos As New List(Of String)
@@ -247,7 +246,7 @@ Public Class DestajoTests
             Assert.Equal({"9862", "Operario 9862", "Ensamble 9861", "7.14%", "420", "30", "0", "75", "0", "0", "0", "0", "0", "75"}, renglones.Single())
         Finally
             If sinSemana Then Sql("DELETE FROM tblcalendario WHERE id = 9868")
-            If sinFactor Then Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc=662 AND ident=70")
+            Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ctipodoc=662 AND ident=70")
             BorraEficiencias()
         End Try
     End Sub

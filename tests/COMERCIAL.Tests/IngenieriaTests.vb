@@ -125,8 +125,7 @@ Public Class IngenieriaTests
     Public Sub OperacionNuevaSeGuardaEnMoldesConSuProceso()
         AbreEmpresaDemo()
         Sql("DELETE FROM moldes WHERE cve_molde = @p0", "OPT1")
-        ' Lo que la forma lee al abrirse: la opción 44 (operación integradora), estados, propiedades y un proceso.
-        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident = 44 AND ctipodoc = 102").Rows.Count = 0 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Operación integradora', 0, 102)")
+        ' Lo que la forma lee al abrirse: estados, propiedades y un proceso.
         If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 30").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, '1', 'ACTIVO', 30)")
         If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 91").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, 'PROPIO', 'PROPIO', 91)")
         If Sql("SELECT clave FROM procesos").Rows.Count = 0 Then Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('INY', 'INYECCION', 3600, 0, 0, 0, 0, 0, 0, 1)")
@@ -368,9 +367,6 @@ Public Class IngenieriaTests
     <Fact>
     Public Sub ActualizarListaProductosConYSinEstructuraYFiltraPorProducto()
         AbreEmpresaDemo()
-        ' La opción 44 que la forma lee al abrirse; una empresa nueva no la trae.
-        Dim sinOpcion44 As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident = 44 AND ctipodoc = 102").Rows.Count = 0
-        If sinOpcion44 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Operación integradora', 0, 102)")
         Dim frm As New FrmIng20
         Dim avisos As New List(Of String)
         Dim rejilla As DataGridView = CType(Campo(frm, "dgvMolMaq"), DataGridView)
@@ -394,7 +390,6 @@ Public Class IngenieriaTests
         End Using
         frm.Hide()
         Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9642")
-        If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident = 44 AND ctipodoc = 102")
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Assert.Equal({"PT9642:OP9642", "PT9643:"}, filas.ToArray)
         BorraSiembra()

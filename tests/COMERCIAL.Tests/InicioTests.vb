@@ -19,7 +19,7 @@ Public Class InicioTests
 
     Private Shared Sub ServidorSuplente()
         OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
-        OdbConnection.sInstancia = "127.0.0.1"
+        OdbConnection.sInstancia = InstanciaSuplente()
         OdbConnection.sUsuario = "sa"
         OdbConnection.sPassword = "x"
         OdbConnection.sBaseDatos = "CompacWAdmin"
@@ -60,6 +60,51 @@ Public Class InicioTests
         Finally
             mantto.operacion("INSERT INTO tblaccesostks (iduser,idacceso,operacion,edoitem) VALUES (1,'M10000',0,1)")
         End Try
+    End Sub
+
+    ' Una empresa nueva recibe de tblActualiza la configuración por omisión que leen las pantallas
+    ' (lo que FrmGen08 guarda tal como abre), incluidas las tres filas de correo que FrmCng01 lee por posición.
+    <Fact>
+    Public Sub UnaEmpresaNuevaTraeLaConfiguracionPorOmision()
+        AbreEmpresaDemo()
+        Dim version As Object = Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=666").Rows(0)(0)
+        Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ctipodoc=666")
+        Sql("DELETE FROM tblconfiguraciontk WHERE (ident=44 AND ctipodoc=102) OR (ident=24 AND ctipodoc=110)")
+        Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=5000")
+        Try
+            Call New ClsGeneraTablas().verifica_datos("General")
+            Dim dts As New CLSdevuelveDts
+            Assert.False(CBool(dts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ident=44 AND ctipodoc=102", "S").Trim))
+            Assert.NotEqual(0, CInt(dts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=110 and ident=24", "I")))
+            Assert.Equal(3, Sql("SELECT clave FROM tblconceptostk WHERE ident=1 AND ctipodoc=5000").Rows.Count)
+        Finally
+            Sql("UPDATE tblconfiguraciontk SET valor=@p0 WHERE ctipodoc=666", version)
+        End Try
+    End Sub
+
+    ' Mensaje muestra el texto también con los tipos fuera de 0 a 3 que le pasan sus llamadores (4, 48, 64, 109…).
+    <Fact>
+    Public Sub MensajeMuestraElTextoDeCualquierTipo()
+        Dim lbl As New Label, pic As New PictureBox
+        Call New CLSLlenaControl().Mensaje(lbl, pic, "Seleccione un usuario", 109)
+        Assert.Equal("Seleccione un usuario", lbl.Text)
+        Assert.NotNull(pic.Image)
+    End Sub
+
+    ' Una pantalla que no puede abrirse aquí (FrmPln02, runtime de protección) avisa su error y el
+    ' programa sigue con la ventana principal habilitada.
+    <Fact>
+    Public Sub ElMenuSigueSiUnaPantallaFallaAlAbrir()
+        AbreEmpresaDemo()
+        Principal.ConfiguraPermisos()
+        Dim avisos As New List(Of String)
+        Dim opcion As ToolStripMenuItem = Principal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
+            SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) CStr(i.Tag) = "FrmPln02")
+        Using CierraAvisos(avisos)
+            opcion.PerformClick()
+        End Using
+        Assert.Single(avisos)
+        Assert.True(Principal.Enabled)
     End Sub
 
     <Fact>

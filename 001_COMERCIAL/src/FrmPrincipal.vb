@@ -139,8 +139,12 @@ Public Class FrmPrincipal
             OdbConnection.sTipoSistema = iRegistroAdminPaq.set_TipoSystem()
         End If
         If OdbConnection.sTipoSistema = "" Then Return False
-        ' En AdminPAQ el inicio pasa por la licencia (Librerias.SL, que lee el registro de AdminPAQ) antes del acceso.
-        If OdbConnection.sTipoSistema = "AdminPAQ" AndAlso Not rush.Verificar(New Librerias.Modulos) Then Return False
+        ' En AdminPAQ el inicio pasa por la licencia (Librerias.SL, que lee el registro de AdminPAQ) antes del acceso;
+        ' si la rechaza, no da el servidor de los datos (y pide Application.Exit) y el programa termina.
+        If OdbConnection.sTipoSistema = "AdminPAQ" Then
+            Dim modulos As New Librerias.Modulos
+            If Not rush.Verificar(modulos) OrElse modulos.Servidor = "" Then Return False
+        End If
 
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
             If iRegistroAdminPaq.get_informacion_Produccion() = 0 Then

@@ -28,10 +28,11 @@ Partial Public Class FrmTes01
             '----------
 
             Dim pedidos = From pedido In dtDocumento, producto In dtProducto _
-                        Where pedido("CIDPRODU01") = producto("CIDPRODU01") _
+                        Where pedido("CIDPRODU01") = producto("CIDPRODU01") AndAlso pedido("Cfolio") = TxtNoPedido.Text _
                         Select pedido, producto
             IntConPartidas = 0
             DgvPedidos.Rows.Clear()
+            txtPwd.Enabled = True
             For Each Ped In pedidos
                 ' Header fields repeat on every line row, so only the first row is read.
                 If IntConPartidas = 0 Then

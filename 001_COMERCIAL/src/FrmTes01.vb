@@ -90,7 +90,7 @@ Partial Public Class FrmTes01
     End Sub
 
     Private Sub TxtNoPedido_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtNoPedido.KeyPress
-        IClsLlenaControl.Letras(e, TxtNoPedido, 2)
+        IClsLlenaControl.Letras(e, TxtNoPedido, 18)
     End Sub
 
     Private Sub TxtNoPedido_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtNoPedido.KeyUp
@@ -131,8 +131,8 @@ Partial Public Class FrmTes01
                 ' text before the first "-", so "123->A" gives "123". With no "-", Substring gets
                 ' -1 and throws, which the Catch below reports.
                 TxtNoPedido.Text = pedido.Substring(0, pedido.IndexOf("-"))
-                ' The series is read starting three characters after the ">" of the search code.
-                Txtserie.Text = pedido.Substring(pedido.IndexOf(">") + 3)
+                ' The series is the text after the ">" of the search code.
+                Txtserie.Text = pedido.Substring(pedido.IndexOf(">") + 1)
 
                 IClsLlenaControl.Mensaje(LblInfo, PictureBox2, "", 1)
                 llenar()

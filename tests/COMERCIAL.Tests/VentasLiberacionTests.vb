@@ -79,6 +79,49 @@ Public Class VentasLiberacionTests
         Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
     End Sub
 
+    ' Un folio que no existe limpia la forma; F3 elige el 9304 ("9304->", sin serie): se ven solo sus
+    ' partidas, la contraseña se vuelve a capturar y la liberación marca ese pedido, no el 9303.
+    <Fact>
+    Public Sub TesoreriaLiberaSoloElPedidoElegidoConF3()
+        AbreEmpresaDemo()
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
+        SiembraEstado(9301, "LIBERADO CRÉDITO", 10)
+        SiembraEstado(9302, "T", 40)
+        SiembraPedido(9303, 1, 15)
+        SiembraPedido(9304, 1, 15)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = Contesta("¿Desea autorizar", DialogResult.Yes, avisos)
+        Dim frm As New FrmTes01
+        Try
+            frm.Show()
+            Pausa(2)
+            Dim folio As TextBox = CType(Campo(frm, "TxtNoPedido"), TextBox)
+            Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+            folio.Text = "9399"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Assert.Equal("", folio.Text)
+            Dim elige As Timer = EligeEnBusqueda("9304->", avisos)
+            Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+            elige.Stop()
+            Assert.Empty(avisos)
+            Assert.Equal("9304", folio.Text)
+            Assert.Equal("", CType(Campo(frm, "Txtserie"), TextBox).Text)
+            Assert.Equal(1, CType(Campo(frm, "DgvPedidos"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.True(pwd.Enabled)
+            pwd.Text = "admin"
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Assert.Equal(1, CInt(Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9304).Rows(0)(0)))
+            Assert.Equal(0, CInt(Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9303).Rows(0)(0)))
+            Assert.Equal(15, CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9303).Rows(0)(0)))
+        Finally
+            t.Stop()
+            frm.Close()
+            BorraPedido(9303)
+            BorraPedido(9304)
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ValidacionQuitaLaMarcaDePendienteDelPedidoElegido()
         AbreEmpresaDemo()

@@ -47,7 +47,7 @@ Partial Public Class FrmGen05
                                     " LEFT JOIN tblconceptostk Ctk ON Ctk.ident = S.ESTADO AND Ctk.ctipodoc = 10", _
                                     "WHERE S.CFOLIO = " & Val(Trim(txFolio)) & " and tipodoc='P'")
             Else
-                dtsDatos = ICLSDevuelveDts.DevuelveDTS("S.CFOLIO,S.DEPTO,Ctk.clave,S.FECHA,M8.CRAZONSOCIAL", "SEGUIMIENTOLOG S" & _
+                dtsDatos = ICLSDevuelveDts.DevuelveDTS("S.CFOLIO,S.DEPTO,Ctk.clave,S.FECHA,M8.CRAZONSOCIAL CRAZONSO01", "SEGUIMIENTOLOG S" & _
                                         " LEFT JOIN admDocumentos M8 ON S.CFOLIO = M8.CFOLIO AND M8.CIDCONCEPTODOCUMENTO=2 LEFT JOIN tblconceptostk Ctk ON Ctk.ident = S.ESTADO AND Ctk.ctipodoc = 10", _
                                         "WHERE S.CFOLIO = " & Val(Trim(txFolio)) & " and tipodoc='P'")
 

@@ -249,11 +249,11 @@ Partial Public Class FrmGen05
             If dgvRepFolio.RowCount = 0 Then
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Registro no encontrado", enumMensaje.Avertencia)
                 ' When the folio is not found, the fields are cleared, and in folio mode only
-                ' Panel3 is enabled again so another folio can be typed.
+                ' the folio panel (Panel2) is enabled again so another folio can be typed.
                 ICLSLlenaControl.BloqueaControl(Me, True)
                 LimpiarDatos()
                 If rbNF.Checked = True Then
-                    Panel3.Enabled = True
+                    Panel2.Enabled = True
                 End If
                 txtFFolio.Focus()
             Else
@@ -368,7 +368,7 @@ Partial Public Class FrmGen05
             Else
                 If rbNF.Checked = True Then
                     Panel2.Enabled = True
-                    tstConsultar.Enabled = False
+                    tstConsultar.Enabled = True
                     Panel3.Enabled = True
                     txtFFolio.Focus()
                 End If

@@ -2,7 +2,7 @@ Partial Public Class FrmGen05
     Inherits System.Windows.Forms.Form
 
     Private Sub txtFFolio_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtFFolio.KeyPress
-        Me.ICLSLlenaControl.numeros(e, Me.txtFFolio, 0, 0)
+        Me.ICLSLlenaControl.numeros(e, Me.txtFFolio, 19, 0)
     End Sub
     Private Sub folios()
         Dim sWhere As String

@@ -401,7 +401,7 @@ Partial Class FrmGen05
         Me.dgvRepFolio.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle10
         Me.dgvRepFolio.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvRepFolio.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn13, Me.DataGridViewTextBoxColumn14, Me.DataGridViewTextBoxColumn16, Me.DataGridViewTextBoxColumn17, Me.DataGridViewTextBoxColumn15})
-        Me.dgvRepFolio.Location = New System.Drawing.Point(4, 0)
+        Me.dgvRepFolio.Location = New System.Drawing.Point(562, 556)
         Me.dgvRepFolio.Name = "dgvRepFolio"
         Me.dgvRepFolio.ReadOnly = True
         Me.dgvRepFolio.RowHeadersVisible = False
@@ -883,7 +883,7 @@ Partial Class FrmGen05
         Me.txtFFolio.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtFFolio.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtFFolio.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtFFolio.Location = New System.Drawing.Point(54, 21)
+        Me.txtFFolio.Location = New System.Drawing.Point(58, 2)
         Me.txtFFolio.Name = "txtFFolio"
         Me.txtFFolio.Size = New System.Drawing.Size(77, 20)
         Me.txtFFolio.TabIndex = 40
@@ -903,11 +903,11 @@ Partial Class FrmGen05
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel2.Controls.Add(Me.btnFolio)
         Me.Panel2.Controls.Add(Me.Label2)
-        Me.Panel2.Controls.Add(Me.Panel14)
         Me.Panel2.Controls.Add(Me.txtFFolio)
+        Me.Panel2.Controls.Add(Me.Panel14)
         Me.Panel2.Location = New System.Drawing.Point(179, 84)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(138, 25)
+        Me.Panel2.Size = New System.Drawing.Size(205, 27)
         Me.Panel2.TabIndex = 84
         '
         'btnFolio

@@ -125,6 +125,40 @@ Public Class VentasTests
         Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9182)
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=10", 9915)
     End Sub
+    ' En modo "No. Folio" Consultar queda habilitado; un folio que no existe deja otra vez el panel
+    ' del folio para teclear otro, y el pedido 9183 muestra su bitácora con el cliente del pedido.
+    <Fact>
+    Public Sub EstadoDePedidosConsultaElFolioTecleado()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9183)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9183)
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV')", 9183, Today)
+        Sql("INSERT INTO seguimientolog (cfolio, estado, depto, fecha, tipodoc, serie, partida) VALUES (@p0, 15, 'Tesoreria', @p1, 'P', '', 1)", 9183, Now)
+        Dim frm As New FrmGen05
+        Try
+            frm.Show()
+            Pausa(2)
+            Dim trabajo As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker)
+            CType(Campo(frm, "rbNF"), RadioButton).Checked = True
+            Assert.True(CType(Campo(frm, "tstConsultar"), ToolStripButton).Enabled)
+            CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
+            For Each folio As String In {"9189", "9183"}
+                CType(Campo(frm, "txtFFolio"), TextBox).Text = folio
+                Llama(frm, "tstConsultar_Click", frm, EventArgs.Empty)
+                Espera(Function() Not trabajo.IsBusy)
+                Pausa(1)
+                If folio = "9189" Then Assert.True(CType(Campo(frm, "Panel2"), Panel).Enabled)
+            Next
+            Dim dgv As DataGridView = CType(Campo(frm, "dgvRepFolio"), DataGridView)
+            Assert.Equal(1, dgv.RowCount)
+            Assert.Equal("CLIENTE DEMO SA DE CV", CStr(dgv.Rows(0).Cells("DataGridViewTextBoxColumn15").Value).Trim)
+        Finally
+            frm.Close()
+            Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9183)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9183)
+        End Try
+    End Sub
+
     ' Hoja de embarque liberada (doc_embarque/mov_embarque, como las escribe FrmEmb01) de un pedido en el
     ' host; "Facturar" la carga y "Guardar" da de alta la factura con el SDK y marca la partida del embarque.
     Private Shared Sub SiembraEmbarque(folio As Integer)

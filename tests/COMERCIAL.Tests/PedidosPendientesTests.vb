@@ -42,8 +42,10 @@ Public Class PedidosPendientesTests
                 Dim estados As DataGridView = CType(Campo(frm, "dgvTipEstatus"), DataGridView)
                 Espera(Function() estados.DataSource IsNot Nothing)
                 Assert.Empty(avisos)
-                CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
-                frm.GetType().GetField("idDocPed", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(frm, 2)
+                ' F3 del pedido: el concepto de pedidos (documento modelo 2) es el 2 que une la consulta.
+                Using elige As Timer = EligeEnBusqueda("2", avisos)
+                    Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                End Using
                 ' Día = mes en los límites: el filtro los pasa como texto dd/MM/yyyy.
                 CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = New Date(2030, 1, 1)
                 CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = New Date(2030, 12, 12)

@@ -13,13 +13,13 @@ Partial Public Class FrmEmb01
     Dim IClsLlenaControl As New CLSLlenaControl
     Dim IClsManttoTablas As New ClsManttoTablas
     Dim bandera As Byte = 0
-    Dim banderaAgregar As Integer = 1
+    Dim banderaAgregar As Integer = 0
     Dim totalReg = 0
     Dim ContMov = 0
     ''' <summary>
     ''' As a Byte, this stops at 255; going higher throws OverflowException.
     ''' </summary>
-    Dim partida As Byte = 1
+    Dim partida As Byte = 0
     Dim renAnt As Integer = 0
     ''' <summary>
     ''' VB bounds are inclusive: 5001 entries, indexes 0 to 5000.

@@ -8,11 +8,11 @@ Partial Public Class FrmEmb01
                 IClsLlenaControl.Mensaje(LblInfo, picMsg, "", 0)
                 ' Status shown is the concept key for document type 10, looked up by the order's
                 ' folio.
-                Label23.Text = IClsDevuelveDts.DevuelveValor("E.Clave", "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado", "WHERE S.Cfolio =" & dgvDocumento.Item(1, dgvDocumento.CurrentRow.Index).Value & " AND E.ctipodoc=10", "S").Trim
+                Label23.Text = IClsDevuelveDts.DevuelveValor("E.Clave", "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado", "WHERE S.Cfolio =" & dgvDocumento.Item(0, dgvDocumento.CurrentRow.Index).Value & " AND E.ctipodoc=10", "S").Trim
                 ' Another order can be loaded only while partida is 0. Otherwise the current one
                 ' is kept and a warning is shown.
                 If partida = 0 Then
-                    If bandera > 1 Then
+                    If bandera > 0 Then
                         Dim cliente As String = Trim(dgvDocumento.Item(2, dgvDocumento.CurrentRow.Index).Value)
                         Dim pedidos = From direccion In dtDirecion
                                       Where (direccion.Field(Of Object)("CTIPODIRE") = 3 Or direccion.Field(Of Object)("CTIPODIRE") = 7) And direccion.Field(Of Object)("cCodigoC01") = cliente
@@ -29,7 +29,7 @@ Partial Public Class FrmEmb01
                         Dim Pnombre As String
 
                         Dim Lote As String
-                        folioPedido = Trim(dgvDocumento.Item(1, dgvDocumento.CurrentRow.Index).Value)
+                        folioPedido = Trim(dgvDocumento.Item(0, dgvDocumento.CurrentRow.Index).Value)
                         Dim a = dgvDocumento.Item(0, dgvDocumento.CurrentRow.Index).Value.ToString.Trim
                         ' Ordering by movement id fixes the line numbering used for the names
                         ' below.
@@ -93,15 +93,15 @@ Partial Public Class FrmEmb01
                                 ' The detail code is folio plus line name, followed by "_" and the
                                 ' serie only when the order has one.
                                 If dgvDocumento.Item("cSerie", dgvDocumento.CurrentRow.Index).Value <> "" Then
-                                    DgvDetalle.Rows(aux).Cells(4).Value = Trim(pedidos1.pedido("cfolio").ToString) & Pnombre & "_" & dgvDocumento.Item("cSerie", dgvDocumento.CurrentRow.Index).Value
+                                    DgvDetalle.Rows(aux).Cells(1).Value = Trim(pedidos1.pedido("cfolio").ToString) & Pnombre & "_" & dgvDocumento.Item("cSerie", dgvDocumento.CurrentRow.Index).Value
                                 Else
-                                    DgvDetalle.Rows(aux).Cells(4).Value = Trim(pedidos1.pedido("cfolio").ToString) & Pnombre
+                                    DgvDetalle.Rows(aux).Cells(1).Value = Trim(pedidos1.pedido("cfolio").ToString) & Pnombre
                                 End If
 
-                                DgvDetalle.Rows(aux).Cells(1).Value = Trim(pedidos1.producto("Ccodigop01").ToString())
-                                DgvDetalle.Rows(aux).Cells(2).Value = Trim(pedidos1.producto("Cnombrep01").ToString())
-                                DgvDetalle.Rows(aux).Cells(3).Value = FormatNumber(cns, iDecimal, vbTrue, vbFalse, vbTrue)
-                                DgvDetalle.Rows(aux).Cells(5).Value = FormatNumber(Trim(pedidos1.pedido("Cunidades").ToString()), iDecimal, vbFalse, vbFalse, vbFalse)
+                                DgvDetalle.Rows(aux).Cells(2).Value = Trim(pedidos1.producto("Ccodigop01").ToString())
+                                DgvDetalle.Rows(aux).Cells(3).Value = Trim(pedidos1.producto("Cnombrep01").ToString())
+                                DgvDetalle.Rows(aux).Cells(5).Value = FormatNumber(cns, iDecimal, vbTrue, vbFalse, vbTrue)
+                                DgvDetalle.Rows(aux).Cells(4).Value = FormatNumber(Trim(pedidos1.pedido("Cunidades").ToString()), iDecimal, vbFalse, vbFalse, vbFalse)
                                 ' Keeps only the first 10 characters of the expiry value.
                                 DgvDetalle.Rows(aux).Cells(6).Value = Mid(Trim(pedidos1.pedido("CFECHAEX01").ToString()), 1, 10)
                                 DgvDetalle.Rows(aux).Cells(7).Value = Lote

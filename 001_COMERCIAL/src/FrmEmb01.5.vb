@@ -36,14 +36,14 @@ Partial Public Class FrmEmb01
             If txtCantidad.Text <> "" Then
                 Dim cantidadAcumulada As Double
                 cantidadAcumulada = buscaCodigo()
-                ' The value from buscaCodigo plus the new amount is compared with column 6 of the
-                ' selected detail line. Only when column 6 is exceeded are matching product rows
-                ' checked against column 7.
-                If cantidadAcumulada + txtCantidad.Text > DgvDetalle(6, DgvDetalle.CurrentRow.Index).Value Then
+                ' The value from buscaCodigo plus the new amount is compared with the pending units
+                ' (column 5) of the selected detail line. Only when they are exceeded are the rows of
+                ' the same product (column 2) checked against their pending units.
+                If cantidadAcumulada + txtCantidad.Text > DgvDetalle(5, DgvDetalle.CurrentRow.Index).Value Then
                     ' The last grid row is not examined.
                     For i As Integer = 0 To DgvDetalle.RowCount - 2
-                        If DgvDetalle(0, i).Value = DgvDetalle(0, DgvDetalle.CurrentRow.Index).Value Then
-                            If cantidadAcumulada + txtCantidad.Text < DgvDetalle(7, i).Value Then
+                        If DgvDetalle(2, i).Value = DgvDetalle(2, DgvDetalle.CurrentRow.Index).Value Then
+                            If cantidadAcumulada + txtCantidad.Text < DgvDetalle(5, i).Value Then
                                 IClsLlenaControl.Mensaje(LblInfo, picMsg, "No se puede agregar mas partidas de este producto ya que tiene el tope de unidades pendientes")
                                 picMsg.Focus()
                                 Exit Sub
@@ -55,15 +55,15 @@ Partial Public Class FrmEmb01
             End If
 
             If banderaAgregar = 0 Then
-                If dgvLote.Item(2, dgvLote.CurrentRow.Index).Value = 0 Then
+                If dgvLote.Item(0, dgvLote.CurrentRow.Index).Value = 0 Then
                     IClsLlenaControl.Mensaje(LblInfo, picMsg, "No se puede agregar existencias en cero")
                     picMsg.Focus()
                     Exit Sub
                 End If
-                ' A lot whose column 1 differs from the detail line's column 2 needs a nonzero
-                ' flag in column 4. A lot that matches skips this check.
-                If dgvLote.Item(1, dgvLote.CurrentRow.Index).Value <> DgvDetalle(2, DgvDetalle.CurrentRow.Index).Value Then
-                    If dgvLote.Item(4, dgvLote.CurrentRow.Index).Value = 0 Then
+                ' A lot not named after the detail line (column 1) needs a nonzero Disponible
+                ' flag (column 2). A lot that matches skips this check.
+                If dgvLote.Item(1, dgvLote.CurrentRow.Index).Value <> DgvDetalle(1, DgvDetalle.CurrentRow.Index).Value Then
+                    If dgvLote.Item(2, dgvLote.CurrentRow.Index).Value = 0 Then
                         IClsLlenaControl.Mensaje(LblInfo, picMsg, "El lote seleccionado no está disponible")
                         picMsg.Focus()
                         Exit Sub
@@ -85,7 +85,7 @@ Partial Public Class FrmEmb01
             'Este es el modo normal sin movimientos al control de lote i4 factura
             If banderaAgregar = 0 Then
                 If txtCantidad.Text <> "" And txtCantidad.Text > 0 Then
-                    If CDbl(dgvLote.Item(2, dgvLote.CurrentRow.Index).Value) < CDbl(txtCantidad.Text) Then
+                    If CDbl(dgvLote.Item(0, dgvLote.CurrentRow.Index).Value) < CDbl(txtCantidad.Text) Then
                         IClsLlenaControl.Mensaje(LblInfo, picMsg, "La cantidad es mayor a las existencias")
                         picMsg.Focus()
                         Exit Sub
@@ -127,46 +127,36 @@ Partial Public Class FrmEmb01
                     If cantidadAux = 0 Then
                         dgvEmbarques.Rows.Add()
                         fila = dgvEmbarques.RowCount - 1
-                        dgvEmbarques.Rows(fila).Cells(18).Value = Me.txtFolio.Text
-                        dgvEmbarques.Rows(fila).Cells(4).Value = DgvDocumento.Item(1, DgvDocumento.CurrentRow.Index).Value
-                        dgvEmbarques.Rows(fila).Cells(9).Value = dgvLote.Item(3, dgvLote.CurrentRow.Index).Value
-                        dgvEmbarques.Rows(fila).Cells(8).Value = Trim(DgvDocumento.Item(4, DgvDocumento.CurrentRow.Index).Value)
-                        dgvEmbarques.Rows(fila).Cells(19).Value = DgvDocumento.Item(11, DgvDocumento.CurrentRow.Index).Value
-                        dgvEmbarques.Rows(fila).Cells(1).Value = Me.DgvDetalle.Item(3, Me.DgvDetalle.CurrentRow.Index).Value
-                        dgvEmbarques.Rows(fila).Cells(6).Value = Me.DgvDetalle.Item(4, Me.DgvDetalle.CurrentRow.Index).Value
-                        dgvEmbarques.Rows(fila).Cells(10).Value = Trim(txtFormaEmp.Text)
-                        dgvEmbarques.Rows(fila).Cells(11).Value = Trim(txtPiezaEmp.Text)
-                        dgvEmbarques.Rows(fila).Cells(12).Value = FormatNumber(cantidadTotal, iDecimal)
-                        dgvEmbarques.Rows(fila).Cells(16).Value = "S/M"
+                        dgvEmbarques.Rows(fila).Cells("folio_nombre").Value = Me.txtFolio.Text
+                        dgvEmbarques.Rows(fila).Cells("Clote").Value = DgvDocumento.Item(1, DgvDocumento.CurrentRow.Index).Value
+                        dgvEmbarques.Rows(fila).Cells("lote").Value = dgvLote.Item(1, dgvLote.CurrentRow.Index).Value
+                        dgvEmbarques.Rows(fila).Cells("cliente").Value = Trim(DgvDocumento.Item(4, DgvDocumento.CurrentRow.Index).Value)
+                        dgvEmbarques.Rows(fila).Cells("pedidoCli").Value = DgvDocumento.Item(3, DgvDocumento.CurrentRow.Index).Value
+                        dgvEmbarques.Rows(fila).Cells("Cproducto").Value = Me.DgvDetalle.Item(2, Me.DgvDetalle.CurrentRow.Index).Value
+                        dgvEmbarques.Rows(fila).Cells("Partida").Value = Me.DgvDetalle.Item(1, Me.DgvDetalle.CurrentRow.Index).Value
+                        dgvEmbarques.Rows(fila).Cells("Formaemp").Value = Trim(txtFormaEmp.Text)
+                        dgvEmbarques.Rows(fila).Cells("PiezasEmp").Value = Trim(txtPiezaEmp.Text)
+                        dgvEmbarques.Rows(fila).Cells("ccantidad").Value = FormatNumber(cantidadTotal, iDecimal)
+                        dgvEmbarques.Rows(fila).Cells("cmaquila").Value = "S/M"
                         ' Chr(13) separates the typed observation from the delivery address in one
                         ' cell.
-                        dgvEmbarques.Rows(fila).Cells(17).Value = txtObserv.Text & Chr(13) & dirEnv
-                        dgvEmbarques.Rows(fila).Cells(20).Value = Trim(DgvDocumento.Item(16, DgvDocumento.CurrentRow.Index).Value)
-                        dgvEmbarques.Rows(fila).Cells(21).Value = Trim(Me.DgvDetalle.Item(15, Me.DgvDetalle.CurrentRow.Index).Value)
-                        dgvEmbarques.Rows(fila).Cells(22).Value = Trim(Me.DgvDetalle.Item(4, Me.DgvDetalle.CurrentRow.Index).Value)
-                        dgvEmbarques.Rows(fila).Cells(26).Value = "0"
-                        dgvEmbarques.Rows(fila).Cells(5).Value = Trim(Me.DgvDetalle.Item(18, Me.DgvDetalle.CurrentRow.Index).Value)
-                        dgvEmbarques.Rows(fila).Cells(24).Value = "0"
-                        dgvEmbarques.Rows(fila).Cells(2).Value = Trim(Me.DgvDetalle.Item(19, Me.DgvDetalle.CurrentRow.Index).Value)
-                        dgvEmbarques.Rows(fila).Cells(25).Value = "0"
-                        dgvEmbarques.Rows(fila).Cells(14).Value = Trim(Me.DgvDetalle.Item(22, Me.DgvDetalle.CurrentRow.Index).Value)
-                        ' Column 15 takes the value from detail column 5 only when detail column
-                        ' 16 is not blank. Otherwise it gets 0.
-                        If Trim(Me.DgvDetalle.Item(16, Me.DgvDetalle.CurrentRow.Index).Value) <> "" Then
-                            dgvEmbarques.Rows(fila).Cells(15).Value = Trim(Me.DgvDetalle.Item(5, Me.DgvDetalle.CurrentRow.Index).Value)
-                        Else
-                            dgvEmbarques.Rows(fila).Cells(15).Value = 0
-                        End If
-                        dgvEmbarques.Rows(fila).Cells(23).Value = Trim(dgvLote.Item(0, dgvLote.CurrentRow.Index).Value)
+                        dgvEmbarques.Rows(fila).Cells("cobservaciones").Value = txtObserv.Text & Chr(13) & dirEnv
+                        dgvEmbarques.Rows(fila).Cells("pedido").Value = Trim(DgvDocumento.Item(0, DgvDocumento.CurrentRow.Index).Value)
+                        dgvEmbarques.Rows(fila).Cells("Movorigen").Value = Trim(Me.DgvDetalle.Item(7, Me.DgvDetalle.CurrentRow.Index).Value)
+                        dgvEmbarques.Rows(fila).Cells("Producto").Value = Trim(Me.DgvDetalle.Item(3, Me.DgvDetalle.CurrentRow.Index).Value)
+                        dgvEmbarques.Rows(fila).Cells("cidPartida").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("cidproducto").Value = Trim(Me.DgvDetalle.Item(8, Me.DgvDetalle.CurrentRow.Index).Value)
+                        dgvEmbarques.Rows(fila).Cells("maquila").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("FechaEmb").Value = Trim(Me.DgvDetalle.Item(6, Me.DgvDetalle.CurrentRow.Index).Value)
+                        dgvEmbarques.Rows(fila).Cells("cIdMov").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("Backorder").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("TipoEmb").Value = 0
+                        dgvEmbarques.Rows(fila).Cells("cidalmacen").Value = Trim(dgvLote.Item(4, dgvLote.CurrentRow.Index).Value)
 
                         ' This changes only the stock shown in the lot grid, so later additions in
                         ' this session are checked against the reduced figure.
-                        Me.dgvLote.Item(2, dgvLote.CurrentRow.Index).Value = Me.dgvLote.Item(2, dgvLote.CurrentRow.Index).Value - dgvEmbarques.Rows(fila).Cells(11).Value
+                        Me.dgvLote.Item(0, dgvLote.CurrentRow.Index).Value = Me.dgvLote.Item(0, dgvLote.CurrentRow.Index).Value - dgvEmbarques.Rows(fila).Cells("ccantidad").Value
 
-                        ' A lot flagged 1 in column 7 has column 8 reset to 0 once it is used.
-                        If dgvLote.Item(7, dgvLote.CurrentRow.Index).Value = 1 Then
-                            dgvLote.Item(8, dgvLote.CurrentRow.Index).Value = 0
-                        End If
                         ' txtCantidad was set to zero above, so partida is 0 on this path.
                         If Me.txtCantidad.Text = 0 Then
                             partida = 0
@@ -202,7 +192,7 @@ Partial Public Class FrmEmb01
                 If dgvLote2.RowCount > 0 Then
                     ' The check only runs when a lot row exists. An empty lot grid is reported
                     ' below as a product without lot stock.
-                    If txtCantidad2.Text > dgvLote2.Item(2, dgvLote2.CurrentRow.Index).Value Then
+                    If txtCantidad2.Text > dgvLote2.Item(0, dgvLote2.CurrentRow.Index).Value Then
                         MsgBox("La cantidad es mayor a la existencia", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
@@ -217,9 +207,7 @@ Partial Public Class FrmEmb01
                     Exit Sub
                 End If
 
-                ' Column 10 of the lot is the availability flag for manual lines, not column 4 as
-                ' in order mode.
-                If dgvLote2.Item(10, dgvLote2.CurrentRow.Index).Value = 0 Then
+                If dgvLote2.Item(2, dgvLote2.CurrentRow.Index).Value = 0 Then
                     MsgBox("El lote seleccionado no esta disponible", MsgBoxStyle.Information)
                     Exit Sub
                 End If
@@ -229,40 +217,35 @@ Partial Public Class FrmEmb01
                     If cantidadAux = 0 Then
                         dgvEmbarques.Rows.Add()
                         fila = dgvEmbarques.RowCount - 1
-                        dgvEmbarques.Rows(fila).Cells(2).Value = Me.txtFolio.Text
-                        dgvEmbarques.Rows(fila).Cells(18).Value = "0"
-                        dgvEmbarques.Rows(fila).Cells(3).Value = dgvLote2.Item(1, dgvLote2.CurrentRow.Index).Value
-                        dgvEmbarques.Rows(fila).Cells(4).Value = "S/PC"
-                        dgvEmbarques.Rows(fila).Cells(8).Value = Trim(Me.txtDesCli.Text)
-                        dgvEmbarques.Rows(fila).Cells(9).Value = Trim(Me.txtProducto.Text)
-                        dgvEmbarques.Rows(fila).Cells(10).Value = Trim(Me.txtDesProd.Text)
-                        dgvEmbarques.Rows(fila).Cells(11).Value = Trim(Me.txtFormEmp2.Text)
-                        dgvEmbarques.Rows(fila).Cells(12).Value = Trim(Me.txtPzaEmp2.Text)
-                        dgvEmbarques.Rows(fila).Cells(13).Value = Me.txtCantidad2.Text
-                        ' Cells 15 and 16 are filled depending on the checkbox. A manual line
-                        ' carries only one of the two marks.
+                        dgvEmbarques.Rows(fila).Cells("folio_nombre").Value = Me.txtFolio.Text
+                        dgvEmbarques.Rows(fila).Cells("pedido").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("lote").Value = dgvLote2.Item(1, dgvLote2.CurrentRow.Index).Value
+                        dgvEmbarques.Rows(fila).Cells("pedidoCli").Value = "S/PC"
+                        dgvEmbarques.Rows(fila).Cells("Clote").Value = Trim(Me.txtDesCli.Text)
+                        dgvEmbarques.Rows(fila).Cells("Cproducto").Value = Trim(Me.txtProducto.Text)
+                        dgvEmbarques.Rows(fila).Cells("Producto").Value = Trim(Me.txtDesProd.Text)
+                        dgvEmbarques.Rows(fila).Cells("Formaemp").Value = Trim(Me.txtFormEmp2.Text)
+                        dgvEmbarques.Rows(fila).Cells("PiezasEmp").Value = Trim(Me.txtPzaEmp2.Text)
+                        dgvEmbarques.Rows(fila).Cells("ccantidad").Value = Me.txtCantidad2.Text
+                        ' The checkbox marks the manual line as maquila (C/M, Smaquila 1) or not.
                         If pedido Then
-                            dgvEmbarques.Rows(fila).Cells(16).Value = "C/M"
+                            dgvEmbarques.Rows(fila).Cells("cmaquila").Value = "C/M"
+                            dgvEmbarques.Rows(fila).Cells("maquila").Value = "1"
                         Else
-                            dgvEmbarques.Rows(fila).Cells(15).Value = "S/M"
+                            dgvEmbarques.Rows(fila).Cells("cmaquila").Value = "S/M"
+                            dgvEmbarques.Rows(fila).Cells("maquila").Value = "0"
                         End If
-                        dgvEmbarques.Rows(fila).Cells(17).Value = txtObserv2.Text
-                        dgvEmbarques.Rows(fila).Cells(20).Value = idCliente
-                        ' Cells 3, 12 and 13 are written more than once. The last writes leave
-                        ' cell 3 as "1", cell 12 as "0" and cell 13 empty.
-                        dgvEmbarques.Rows(fila).Cells(12).Value = idProducto
-                        dgvEmbarques.Rows(fila).Cells(28).Value = "0"
-                        dgvEmbarques.Rows(fila).Cells(3).Value = "1"
-                        dgvEmbarques.Rows(fila).Cells(0).Value = ""
-                        If pedido Then
-                            dgvEmbarques.Rows(fila).Cells(7).Value = Chr(13)
-                        Else
-                            dgvEmbarques.Rows(fila).Cells(6).Value = "S/M"
-                        End If
-                        dgvEmbarques.Rows(fila).Cells(13).Value = ""
-                        dgvEmbarques.Rows(fila).Cells(12).Value = "0"
-                        dgvEmbarques.Rows(fila).Cells(1).Value = dgvLote2.Item(12, dgvLote2.CurrentRow.Index).Value
-                        dgvEmbarques.Rows(fila).Cells(25).Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("cobservaciones").Value = txtObserv2.Text
+                        dgvEmbarques.Rows(fila).Cells("cliente").Value = idCliente
+                        dgvEmbarques.Rows(fila).Cells("cidproducto").Value = idProducto
+                        dgvEmbarques.Rows(fila).Cells("cidPartida").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("TipoEmb").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("FechaEmb").Value = ""
+                        dgvEmbarques.Rows(fila).Cells("Movorigen").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("Partida").Value = ""
+                        dgvEmbarques.Rows(fila).Cells("cIdMov").Value = "0"
+                        dgvEmbarques.Rows(fila).Cells("cidalmacen").Value = dgvLote2.Item(4, dgvLote2.CurrentRow.Index).Value
+                        dgvEmbarques.Rows(fila).Cells("Backorder").Value = "0"
                         ' All manual inputs are reset, and the lot grid is cleared through
                         ' dtLote2, so the next line must pick a client, product and lot again.
                         txtCantidad2.Text = "0.00"

@@ -13,8 +13,8 @@ Partial Public Class FrmEmb01
         'Esta funcion envia la cantidad
         buscaCodigo = 0
 
-        ' Adds column 13 of every shipment row whose column 11 matches the selected detail line
-        ' and whose column 20 matches the selected document. Gives 0 when no row matches or the
+        ' Adds the quantity of every shipment row whose origin movement matches the selected
+        ' detail line and whose order matches the selected document. Gives 0 when no row matches or the
         ' grid is empty.
         For i = 0 To dgvEmbarques.RowCount - 1
 
@@ -27,8 +27,8 @@ Partial Public Class FrmEmb01
             Dim Ridentprod2 As String = dgvEmbarques.Item(3, i).Value
 
             ' Both grids must have a current row here, or the lookup throws.
-            If (DgvDetalle.Item(31, DgvDetalle.CurrentRow.Index).Value = dgvEmbarques.Item(11, i).Value) And (dgvDocumento.Item(10, dgvDocumento.CurrentRow.Index).Value = dgvEmbarques.Item(20, i).Value) Then
-                buscaCodigo += CDbl(dgvEmbarques.Item(13, i).Value)
+            If (DgvDetalle.Item(7, DgvDetalle.CurrentRow.Index).Value = dgvEmbarques.Item("Movorigen", i).Value) And (dgvDocumento.Item(0, dgvDocumento.CurrentRow.Index).Value = dgvEmbarques.Item("pedido", i).Value) Then
+                buscaCodigo += CDbl(dgvEmbarques.Item("ccantidad", i).Value)
             End If
         Next
     End Function
@@ -61,9 +61,7 @@ Partial Public Class FrmEmb01
 
                 Else
 
-                    ' Called with pedido 1, so only the second packing boxes and the second lot
-                    ' grid are filled from a click.
-                    detalle(Trim(DgvDetalle.Item(2, DgvDetalle.CurrentRow.Index).Value), 1, Trim(DgvDetalle.Item(26, DgvDetalle.CurrentRow.Index).Value))
+                    detalle(Trim(DgvDetalle.Item(2, DgvDetalle.CurrentRow.Index).Value), 2, Trim(DgvDetalle.Item(8, DgvDetalle.CurrentRow.Index).Value))
 
                 End If
 
@@ -234,9 +232,9 @@ Partial Public Class FrmEmb01
                     If pedido = 2 Then
                         txtFormaEmp.Text = dt(i)(0)
                         txtPiezaEmp.Text = FormatNumber(dt(i)(1), iDecimal, TriState.True, TriState.False, TriState.True)
-                        ' The amount still to ship is the ordered quantity in column 26 minus what
+                        ' The amount still to ship is the pending quantity in column 5 minus what
                         ' has already been shipped.
-                        txtCantidad.Text = FormatNumber(DgvDetalle.Item(26, DgvDetalle.CurrentRow.Index).Value - acumuladoProd(), iDecimal, TriState.True, TriState.False, TriState.True)
+                        txtCantidad.Text = FormatNumber(DgvDetalle.Item(5, DgvDetalle.CurrentRow.Index).Value - acumuladoProd(), iDecimal, TriState.True, TriState.False, TriState.True)
 
                         ' Zero pieces per package is shown as 1 and also saved as 1 in the product
                         ' record of the active system.
@@ -285,7 +283,7 @@ Partial Public Class FrmEmb01
 
                 buscalote(dgvLote)
 
-                checaExistenciasGrid(dgvLote, DgvDetalle.Item(24, DgvDetalle.CurrentRow.Index).Value)
+                checaExistenciasGrid(dgvLote, DgvDetalle.Item(2, DgvDetalle.CurrentRow.Index).Value)
 
 
             Else

@@ -2,9 +2,9 @@ Partial Public Class FrmEmb01
     Inherits System.Windows.Forms.Form
 
     Private Sub buscalote(ByVal lote As DataGridView)
-        For i = 0 To lote.RowCount - 3
-            If lote.Item(3, i).Value = DgvDetalle.Item(0, DgvDetalle.CurrentRow.Index).Value Then
-                lote.CurrentCell = lote.Item(13, i)
+        For i = 0 To lote.RowCount - 1
+            If lote.Item(1, i).Value = DgvDetalle.Item(1, DgvDetalle.CurrentRow.Index).Value Then
+                lote.CurrentCell = lote.Item(0, i)
                 Exit For
             End If
         Next
@@ -14,12 +14,12 @@ Partial Public Class FrmEmb01
         Dim sumador As Double = 0
         For indice = 0 To dgvEmbarques.RowCount - 1
             If CStr(dgvEmbarques.Item(1, indice).Value) <> "" Then
-                If DgvDetalle.Item(7, DgvDetalle.CurrentRow.Index).Value = dgvEmbarques.Item(9, indice).Value Then
-                    sumador += dgvEmbarques.Item(23, indice).Value
+                If DgvDetalle.Item(7, DgvDetalle.CurrentRow.Index).Value = dgvEmbarques.Item("Movorigen", indice).Value Then
+                    sumador += dgvEmbarques.Item("ccantidad", indice).Value
                 End If
             Else
-                If DgvDetalle.Item(3, DgvDetalle.CurrentRow.Index).Value = dgvEmbarques.Item(11, indice).Value Then
-                    sumador += dgvEmbarques.Item(20, indice).Value
+                If DgvDetalle.Item(2, DgvDetalle.CurrentRow.Index).Value = dgvEmbarques.Item("Cproducto", indice).Value Then
+                    sumador += dgvEmbarques.Item("ccantidad", indice).Value
                 End If
             End If
         Next
@@ -30,14 +30,14 @@ Partial Public Class FrmEmb01
             Dim Lote As String
             Dim CodAlma As String
             Dim dCantidad As Double
-            For i = 0 To gridLote.RowCount - 2
-                Lote = gridLote.Item(2, i).Value
-                CodAlma = gridLote.Item(3, i).Value
+            For i = 0 To gridLote.RowCount - 1
+                Lote = gridLote.Item(1, i).Value
+                CodAlma = gridLote.Item(4, i).Value
                 If dgvEmbarques.RowCount > 0 Then
                     dCantidad = 0
-                    For pos = 0 To dgvEmbarques.RowCount - 2
-                        If Lote = dgvEmbarques.Item(2, pos).Value And CodAlma = dgvEmbarques.Item(11, pos).Value And sCodProd = dgvEmbarques.Item(4, pos).Value Then
-                            dCantidad += dgvEmbarques.Item(1, pos).Value
+                    For pos = 0 To dgvEmbarques.RowCount - 1
+                        If Lote = dgvEmbarques.Item("lote", pos).Value And CodAlma = dgvEmbarques.Item("cidalmacen", pos).Value And sCodProd = dgvEmbarques.Item("Cproducto", pos).Value Then
+                            dCantidad += dgvEmbarques.Item("ccantidad", pos).Value
                         End If
                     Next
                 Else
@@ -135,10 +135,10 @@ Partial Public Class FrmEmb01
                     End If
                     ldiraModula = totalReg
                 End If
-                For i = ldiraModula To dgvEmbarques.RowCount - 2
+                For i = ldiraModula To dgvEmbarques.RowCount - 1
 
-                    If dgvEmbarques.Rows.Item(i).Cells(6).Value <> "" Then
-                        lDirFecha = dgvEmbarques.Item(25, i).Value
+                    If dgvEmbarques.Rows.Item(i).Cells("FechaEmb").Value <> "" Then
+                        lDirFecha = dgvEmbarques.Item("FechaEmb", i).Value
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             sFechaGuardar = lDirFecha.ToString("{^yyy-MM-dd}")
                         Else
@@ -154,34 +154,34 @@ Partial Public Class FrmEmb01
 
                     IClsManttoTablas.operacion("INSERT INTO Mov_embarque(folio,empresa,pedido,encabezado,idclien01,crazonso01,pedidocli,cidprodu01,cnombrep01,lote,op,cantidad,formaemp,piezasemp," _
                     & "observacio,movorigen,statusemb,tipoemb,Partida,Smaquila,Cfechae,Cidalmacen,Movfinal,Identpar) " _
-                & "VALUES (" & dgvEmbarques.Item(16, i).Value & ",''," _
-                & dgvEmbarques.Item(0, i).Value & ",''," _
-                & dgvEmbarques.Item(5, i).Value & ",'" & dgvEmbarques.Item(24, i).Value & "','" _
-                & dgvEmbarques.Item(23, i).Value & "'," & dgvEmbarques.Item(20, i).Value & ",'" _
-                & dgvEmbarques.Item(22, i).Value & "','" & dgvEmbarques.Item(11, i).Value & "',''," _
-                & CDbl(dgvEmbarques.Item(31, i).Value) & ",'" _
-                & dgvEmbarques.Item(19, i).Value & "'," _
-                & dgvEmbarques.Item(21, i).Value & ",'" _
-                & dgvEmbarques.Item(13, i).Value & "'," _
-                & dgvEmbarques.Item(30, i).Value & ",0," _
-                & dgvEmbarques.Item(12, i).Value & ",'" _
-                & dgvEmbarques.Item(8, i).Value & "'," _
-                & dgvEmbarques.Item(14, i).Value & "," & sFechaGuardar & "," _
-                & dgvEmbarques.Item(26, i).Value & ",0," _
-                & dgvEmbarques.Item(1, i).Value & ")")
+                & "VALUES (" & dgvEmbarques.Item("folio_nombre", i).Value & ",''," _
+                & dgvEmbarques.Item("pedido", i).Value & ",''," _
+                & dgvEmbarques.Item("cliente", i).Value & ",'" & dgvEmbarques.Item("Clote", i).Value & "','" _
+                & dgvEmbarques.Item("pedidoCli", i).Value & "'," & dgvEmbarques.Item("cidproducto", i).Value & ",'" _
+                & dgvEmbarques.Item("Producto", i).Value & "','" & dgvEmbarques.Item("lote", i).Value & "',''," _
+                & CDbl(dgvEmbarques.Item("ccantidad", i).Value) & ",'" _
+                & dgvEmbarques.Item("Formaemp", i).Value & "'," _
+                & dgvEmbarques.Item("PiezasEmp", i).Value & ",'" _
+                & dgvEmbarques.Item("cobservaciones", i).Value & "'," _
+                & dgvEmbarques.Item("Movorigen", i).Value & ",0," _
+                & dgvEmbarques.Item("TipoEmb", i).Value & ",'" _
+                & dgvEmbarques.Item("Partida", i).Value & "'," _
+                & dgvEmbarques.Item("maquila", i).Value & "," & sFechaGuardar & "," _
+                & dgvEmbarques.Item("cidalmacen", i).Value & ",0," _
+                & dgvEmbarques.Item("cidPartida", i).Value & ")")
 
-                    If dgvEmbarques.Rows.Item(i).Cells(27).Value <> 0 Then
+                    If dgvEmbarques.Rows.Item(i).Cells("TipoEmb").Value <> 0 Then
 
-                        IClsManttoTablas.operacion("UPDATE log_entregas_parciales SET Embarque = 1 WHERE ident=" & dgvEmbarques.Rows(i).Cells(28).Value)
+                        IClsManttoTablas.operacion("UPDATE log_entregas_parciales SET Embarque = 1 WHERE ident=" & dgvEmbarques.Rows(i).Cells("cidPartida").Value)
 
-                        Dim dcantidadr As Double = IClsDevuelveDts.DevuelveValor("Cantidadr", "log_entregas_parciales", "WHERE ident=" & dgvEmbarques.Rows(i).Cells(26).Value, "S")
-                        Dim resultado As Double = dcantidadr - dgvEmbarques.Rows(i).Cells(29).Value
-                        IClsManttoTablas.operacion("UPDATE log_entregas_parciales set Cantidadr =" & resultado & "WHERE ident=" & dgvEmbarques.Rows(i).Cells(26).Value)
+                        Dim dcantidadr As Double = IClsDevuelveDts.DevuelveValor("Cantidadr", "log_entregas_parciales", "WHERE ident=" & dgvEmbarques.Rows(i).Cells("cidPartida").Value, "S")
+                        Dim resultado As Double = dcantidadr - dgvEmbarques.Rows(i).Cells("ccantidad").Value
+                        IClsManttoTablas.operacion("UPDATE log_entregas_parciales set Cantidadr =" & resultado & "WHERE ident=" & dgvEmbarques.Rows(i).Cells("cidPartida").Value)
 
                     End If
 
 
-                    Dim DCunidades As String = IClsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & dgvEmbarques.Rows(i).Cells(30).Value & "AND Lote='" & dgvEmbarques.Rows(i).Cells(11).Value & "' AND Cidalmacen=" & dgvEmbarques.Rows(i).Cells(17).Value, "S")
+                    Dim DCunidades As String = IClsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & dgvEmbarques.Rows(i).Cells("cidproducto").Value & "AND Lote='" & dgvEmbarques.Rows(i).Cells("lote").Value & "' AND Cidalmacen=" & dgvEmbarques.Rows(i).Cells("cidalmacen").Value, "S")
                     Dim cunidadesD As Double
                     If DCunidades <> "NULL" Then
                         cunidadesD = DCunidades
@@ -189,11 +189,11 @@ Partial Public Class FrmEmb01
                     Else
                         cunidadesD = 0
                     End If
-                    Dim dcunidadOriginal As Double = dgvEmbarques.Rows(i).Cells(9).Value
+                    Dim dcunidadOriginal As Double = dgvEmbarques.Rows(i).Cells("ccantidad").Value
                     Dim restahall As Double = cunidadesD - dcunidadOriginal
 
-                    IClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades = " & restahall & " WHERE Cidprodu01=" & dgvEmbarques.Rows(i).Cells(18).Value _
-                                              & "AND Lote='" & dgvEmbarques.Rows(i).Cells(8).Value & "' AND Cidalmacen=" & dgvEmbarques.Rows(i).Cells(4).Value)
+                    IClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades = " & restahall & " WHERE Cidprodu01=" & dgvEmbarques.Rows(i).Cells("cidproducto").Value _
+                                              & "AND Lote='" & dgvEmbarques.Rows(i).Cells("lote").Value & "' AND Cidalmacen=" & dgvEmbarques.Rows(i).Cells("cidalmacen").Value)
                 Next
 
                 IClsLlenaControl.Mensaje(LblInfo, picMsg, "El registro se guardo correctamente", 4)

@@ -132,7 +132,7 @@ Partial Public Class FrmEmb01
                 TotalRows = dgvEmbarques.Rows.Count + dtDigesto.Rows.Count
                 For i As Integer = dgvEmbarques.Rows.Count To TotalRows - 1
                     dgvEmbarques.Rows.Add()
-                    dgvEmbarques.Rows(i).Cells("folio_nombre").Value = dtDigesto(j).Item("Comentario01").ToString
+                    dgvEmbarques.Rows(i).Cells("folio_nombre").Value = dtDigesto(j).Item("folio").ToString
                     dgvEmbarques.Rows(i).Cells("pedido").Value = dtDigesto(j).Item("Pedido").ToString
                     dgvEmbarques.Rows(i).Cells("lote").Value = dtDigesto(j).Item("lote").ToString
                     dgvEmbarques.Rows(i).Cells("pedidoCli").Value = dtDigesto(j).Item("PedidoCli").ToString

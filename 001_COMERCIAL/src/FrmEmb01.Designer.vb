@@ -1679,63 +1679,63 @@ Partial Class FrmEmb01
         'folio
         '
         Me.folio.HeaderText = "Folio"
-        Me.folio.Name = "folio"
+        Me.folio.Name = "folio_nombre"
         Me.folio.ReadOnly = True
         Me.folio.Width = 33
         '
         'DataGridViewTextBoxColumn4
         '
         Me.DataGridViewTextBoxColumn4.HeaderText = "Pedido"
-        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.DataGridViewTextBoxColumn4.Name = "pedido"
         Me.DataGridViewTextBoxColumn4.ReadOnly = True
         Me.DataGridViewTextBoxColumn4.Width = 58
         '
         'DataGridViewTextBoxColumn5
         '
         Me.DataGridViewTextBoxColumn5.HeaderText = "Lote"
-        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
+        Me.DataGridViewTextBoxColumn5.Name = "lote"
         Me.DataGridViewTextBoxColumn5.ReadOnly = True
         Me.DataGridViewTextBoxColumn5.Width = 68
         '
         'DataGridViewTextBoxColumn6
         '
         Me.DataGridViewTextBoxColumn6.HeaderText = "Ped. Cliente"
-        Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6"
+        Me.DataGridViewTextBoxColumn6.Name = "pedidoCli"
         Me.DataGridViewTextBoxColumn6.ReadOnly = True
         Me.DataGridViewTextBoxColumn6.Width = 70
         '
         'DataGridViewTextBoxColumn7
         '
         Me.DataGridViewTextBoxColumn7.HeaderText = "Cliente"
-        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
+        Me.DataGridViewTextBoxColumn7.Name = "Clote"
         Me.DataGridViewTextBoxColumn7.ReadOnly = True
         Me.DataGridViewTextBoxColumn7.Width = 67
         '
         'Column8
         '
         Me.Column8.HeaderText = "Clave"
-        Me.Column8.Name = "Column8"
+        Me.Column8.Name = "Cproducto"
         Me.Column8.ReadOnly = True
         Me.Column8.Width = 57
         '
         'Column7
         '
         Me.Column7.HeaderText = "Producto"
-        Me.Column7.Name = "Column7"
+        Me.Column7.Name = "Producto"
         Me.Column7.ReadOnly = True
         Me.Column7.Width = 363
         '
         'Column9
         '
         Me.Column9.HeaderText = "Forma Emp."
-        Me.Column9.Name = "Column9"
+        Me.Column9.Name = "Formaemp"
         Me.Column9.ReadOnly = True
         Me.Column9.Width = 80
         '
         'Column10
         '
         Me.Column10.HeaderText = "Pzas x Emp."
-        Me.Column10.Name = "Column10"
+        Me.Column10.Name = "PiezasEmp"
         Me.Column10.ReadOnly = True
         Me.Column10.Width = 75
         '
@@ -1744,101 +1744,101 @@ Partial Class FrmEmb01
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         Me.Column11.DefaultCellStyle = DataGridViewCellStyle5
         Me.Column11.HeaderText = "Cantidad"
-        Me.Column11.Name = "Column11"
+        Me.Column11.Name = "ccantidad"
         Me.Column11.ReadOnly = True
         '
         'Column12
         '
         Me.Column12.HeaderText = "Maq."
-        Me.Column12.Name = "Column12"
+        Me.Column12.Name = "cmaquila"
         Me.Column12.ReadOnly = True
         Me.Column12.Width = 33
         '
         'Column13
         '
         Me.Column13.HeaderText = "Observaciones"
-        Me.Column13.Name = "Column13"
+        Me.Column13.Name = "cobservaciones"
         Me.Column13.ReadOnly = True
         '
         'Column18
         '
         Me.Column18.HeaderText = "idCli"
-        Me.Column18.Name = "Column18"
+        Me.Column18.Name = "cliente"
         Me.Column18.ReadOnly = True
         Me.Column18.Visible = False
         '
         'Column20
         '
         Me.Column20.HeaderText = "idProd"
-        Me.Column20.Name = "Column20"
+        Me.Column20.Name = "cidproducto"
         Me.Column20.ReadOnly = True
         Me.Column20.Visible = False
         '
         'Column21
         '
         Me.Column21.HeaderText = "movOrigen"
-        Me.Column21.Name = "Column21"
+        Me.Column21.Name = "Movorigen"
         Me.Column21.ReadOnly = True
         Me.Column21.Visible = False
         '
         'Column22
         '
         Me.Column22.HeaderText = "tipoEmb"
-        Me.Column22.Name = "Column22"
+        Me.Column22.Name = "TipoEmb"
         Me.Column22.ReadOnly = True
         Me.Column22.Visible = False
         '
         'Column23
         '
         Me.Column23.HeaderText = "Partida"
-        Me.Column23.Name = "Column23"
+        Me.Column23.Name = "Partida"
         Me.Column23.ReadOnly = True
         '
         'Column24
         '
         Me.Column24.HeaderText = "Smaquila"
-        Me.Column24.Name = "Column24"
+        Me.Column24.Name = "maquila"
         Me.Column24.ReadOnly = True
         Me.Column24.Visible = False
         '
         'Column25
         '
         Me.Column25.HeaderText = "cFechaE"
-        Me.Column25.Name = "Column25"
+        Me.Column25.Name = "FechaEmb"
         Me.Column25.ReadOnly = True
         Me.Column25.Visible = False
         '
         'Column26
         '
         Me.Column26.HeaderText = "tipo"
-        Me.Column26.Name = "Column26"
+        Me.Column26.Name = "Backorder"
         Me.Column26.ReadOnly = True
         '
         'Column27
         '
         Me.Column27.HeaderText = "idmov"
-        Me.Column27.Name = "Column27"
+        Me.Column27.Name = "cIdMov"
         Me.Column27.ReadOnly = True
         Me.Column27.Visible = False
         '
         'Column28
         '
         Me.Column28.HeaderText = "Mover"
-        Me.Column28.Name = "Column28"
+        Me.Column28.Name = "dActivo"
         Me.Column28.ReadOnly = True
         Me.Column28.Width = 30
         '
         'Column31
         '
         Me.Column31.HeaderText = "idLogPedido"
-        Me.Column31.Name = "Column31"
+        Me.Column31.Name = "cidPartida"
         Me.Column31.ReadOnly = True
         Me.Column31.Visible = False
         '
         'Column33
         '
         Me.Column33.HeaderText = "idAlamcen"
-        Me.Column33.Name = "Column33"
+        Me.Column33.Name = "cidalmacen"
         Me.Column33.ReadOnly = True
         Me.Column33.Visible = False
         '

@@ -358,4 +358,93 @@ Public Class ComprasEmbarquesTests
             BorraOrdenMrp(anterior)
         End Try
     End Sub
+
+    ' Pedido 9821 (seguimiento 10) del cliente demo con dos partidas pendientes: 10 de PT001 y 6 de
+    ' MP002, cada una con un lote de la empresa (letra A) en el almacén 1.
+    Private Shared Function SiembraPedidoAEmbarcar() As List(Of String)
+        BorraPedidoAEmbarcar(New List(Of String))
+        Dim agregados As New List(Of String)
+        ' Renglones de configuración que FrmGen08 guarda (validar cajas 15, backorder 44, letra 3).
+        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=15").Rows.Count = 0 Then
+            Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (15,0,'Valida cajas',0,102)") : agregados.Add("15")
+        End If
+        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102").Rows.Count = 0 Then
+            Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (44,0,'Backorder',0,102)") : agregados.Add("44")
+        End If
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then
+            Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'A', 'Identificador de empresa', 1000)") : agregados.Add("3")
+        End If
+        Dim letra As String = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows(0)(0).ToString.Trim
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CTEXTOEXTRA1, CUNIDADESPENDIENTES) VALUES (@p0, 2, 3, '', @p0, 1, 'CLIENTE DEMO SA DE CV', 'OC-9821', 16)", 9821)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CAFECTAEXISTENCIA, CIMPORTEEXTRA2) VALUES (@p0, @p1, 1, 2, 1, 1, 10, 10, 3, 0), (@p2, @p1, 2, 2, 3, 1, 6, 6, 3, 0)", 9821, 9821, 9822)
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 10, 'P', '', 1)", 9821)
+        Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'PT001', 1), ('0', 'MP002', 3)")
+        Sql("INSERT INTO acumuladolotestk (Cidprodu01, Cunidades, lote, Disponible, Cidalmacen) VALUES (1, 50, @p0, 1, 1), (3, 20, @p1, 1, 1)", "9821" & letra & "01", "9821" & letra & "02")
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Camioneta 9821','CM-9821',1,1)", 9821)
+        Return agregados
+    End Function
+
+    Private Shared Sub BorraPedidoAEmbarcar(agregados As List(Of String))
+        For Each folio As DataRow In Sql("SELECT DISTINCT folio FROM mov_embarque WHERE pedido=@p0", 9821).Rows
+            Sql("DELETE FROM doc_embarque WHERE Folio=@p0", folio(0))
+        Next
+        Sql("DELETE FROM mov_embarque WHERE pedido=@p0", 9821)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", 9821)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9821)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='P'", 9821)
+        Sql("DELETE FROM estruc_producto WHERE padre='0' AND codigo IN ('PT001','MP002')")
+        Sql("DELETE FROM acumuladolotestk WHERE lote LIKE '9821%'")
+        Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9821)
+        If agregados.Contains("15") Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=15")
+        If agregados.Contains("44") Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
+        If agregados.Contains("3") Then Sql("DELETE FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
+    End Sub
+
+    ' Hoja de embarque: escoger el pedido lista sus partidas; cada partida con su lote se agrega y
+    ' Guardar deja la hoja, sus dos movimientos y la existencia del lote rebajada.
+    <Fact>
+    Public Sub HojaDeEmbarqueConDosPartidasSeGuarda()
+        AbreEmpresaDemo()
+        Dim agregados As List(Of String) = SiembraPedidoAEmbarcar()
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
+                hoja.Show()
+                Dim pedidos As DataGridView = CType(Campo(hoja, "dgvDocumento"), DataGridView)
+                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                Dim renglon As DataGridViewRow = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "9821")
+                pedidos.CurrentCell = renglon.Cells(0)
+                Llama(hoja, "dgvDocumento_Click", hoja, EventArgs.Empty)
+                Dim detalle As DataGridView = CType(Campo(hoja, "DgvDetalle"), DataGridView)
+                Pausa(0.5)
+                Assert.Empty(avisos)
+                Assert.Equal(2, detalle.Rows.Count)
+                Assert.Equal("PT001", detalle.Rows(0).Cells(2).Value)
+                Assert.Equal(6.0, CDbl(detalle.Rows(1).Cells(5).Value))
+
+                Dim cantidad As TextBox = CType(Campo(hoja, "txtCantidad"), TextBox)
+                For Each partida As Integer In {0, 1}
+                    detalle.CurrentCell = detalle.Rows(partida).Cells(1)
+                    Llama(hoja, "DgvDetalle_CellClick", hoja, New DataGridViewCellEventArgs(1, partida))
+                    cantidad.Text = {"4", "6"}(partida)
+                    Llama(hoja, "tstAgregar_Click", hoja, EventArgs.Empty)
+                Next
+                Dim embarque As DataGridView = CType(Campo(hoja, "dgvEmbarques"), DataGridView)
+                Assert.True(embarque.Rows.Count = 2, CType(Campo(hoja, "LblInfo"), Label).Text & String.Join("|", avisos))
+
+                Dim folio As String = hoja.txtFolio.Text
+                hoja.TxtCodUni.Text = "9821" : hoja.txtNomUni.Text = "Camioneta 9821" : hoja.TxtElabora.Text = "Eva"
+                Llama(hoja, "tstaceptar_Click", hoja, EventArgs.Empty)
+                Assert.Empty(avisos)
+                Assert.Equal(1, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0 AND Unidad=@p1", CLng(folio), 9821).Rows.Count)
+                Dim movs As DataTable = Sql("SELECT cidprodu01, cantidad, lote, cidalmacen FROM mov_embarque WHERE folio=@p0 AND pedido=@p1 ORDER BY cidprodu01", CLng(folio), 9821)
+                Assert.Equal(2, movs.Rows.Count)
+                Assert.Equal({4.0, 6.0}, {CDbl(movs.Rows(0)("cantidad")), CDbl(movs.Rows(1)("cantidad"))})
+                Assert.StartsWith("9821", movs.Rows(1)("lote").ToString)
+                Assert.Equal(46.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
+            End Using
+        Finally
+            BorraPedidoAEmbarcar(agregados)
+        End Try
+    End Sub
 End Class

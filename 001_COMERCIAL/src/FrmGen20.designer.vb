@@ -235,11 +235,11 @@ Partial Class FrmGen20
         Me.grbEncabezado.Controls.Add(Me.txtNomActiv)
         Me.grbEncabezado.Controls.Add(Me.MaskedTextBox1)
         Me.grbEncabezado.Controls.Add(Me.Panel8)
+        Me.grbEncabezado.Controls.Add(Me.txtCodActiv)
         Me.grbEncabezado.Controls.Add(Me.Panel5)
         Me.grbEncabezado.Controls.Add(Me.btnConcepto)
         Me.grbEncabezado.Controls.Add(Me.Label6)
         Me.grbEncabezado.Controls.Add(Me.Label2)
-        Me.grbEncabezado.Controls.Add(Me.txtCodActiv)
         Me.grbEncabezado.Location = New System.Drawing.Point(12, 56)
         Me.grbEncabezado.Name = "grbEncabezado"
         Me.grbEncabezado.Size = New System.Drawing.Size(825, 470)

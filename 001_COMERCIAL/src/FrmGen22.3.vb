@@ -163,12 +163,12 @@ Partial Public Class FrmGen22
                     sMovOmitido = "0"
                 End If
 
-                For j As Integer = 0 To dgvAsignacion.RowCount - 3
+                For j As Integer = 0 To dgvAsignacion.RowCount - 1
                     cadena &= dgvAsignacion.Item(0, j).Value.ToString.Trim & ","
                     ' The grid's dates replace the picker values for each row. The cell text is
                     ' converted to DateTime with the current culture.
-                    fechamov = dgvAsignacion.Item(2, j).Value.ToString.Trim
-                    fechalab = dgvAsignacion.Item(3, j).Value.ToString.Trim
+                    fechamov = dgvAsignacion.Item(11, j).Value.ToString.Trim
+                    fechalab = dgvAsignacion.Item(12, j).Value.ToString.Trim
 
                     ' For AdminPAQ, dates are written as {^yyyy/MM/dd} literals and cancela as
                     ' .F.; otherwise they are quoted strings and 0.
@@ -180,23 +180,23 @@ Partial Public Class FrmGen22
                         fechalab2 = "'" & fechalab.ToString("yyyy/MM/dd") & "'"
                     End If
 
-                    ' Column 6 = "0" means the coupon row was never saved, so a full row is
+                    ' Column 8 = "0" means the coupon row was never saved, so a full row is
                     ' inserted. Any other value only rewrites the work date, minutes and shift
                     ' times of the existing row, found by the ident in column 1.
-                    If dgvAsignacion.Item(6, j).Value.ToString.Trim = "0" Then
+                    If dgvAsignacion.Item(8, j).Value.ToString.Trim = "0" Then
                         'Grabado totalmente
-                        Dim VSiguiente As String = iCLSdevuelveDts.DevuelveValor("Id_act", "tblCupones", "where id=" & NumeroSql(dgvAsignacion.Item(7, j).Value.ToString), "S").Trim
-                        ' Id_act is read from tblCupones for the coupon id in column 7 and stored
-                        ' as idactivida. Columns 8, 9 and 10 supply horacap, cost_act and
+                        Dim VSiguiente As String = iCLSdevuelveDts.DevuelveValor("Id_act", "tblCupones", "where id=" & NumeroSql(dgvAsignacion.Item(0, j).Value.ToString), "S").Trim
+                        ' Id_act is read from tblCupones for the coupon id in column 0 and stored
+                        ' as idactivida. Columns 6, 13 and 14 supply horacap, cost_act and
                         ' minu_act.
                         iClsManttoTablas.operacion("insert into tblcapturaoper(folio,idoperador,idmolde,idactivida,porceprod,totalpza,fecha,cupones,fechatra,jornamin,comidmin,horajor,horacap,cancela,horajorf,cost_act,minu_act)values(" & NumeroSql(txtFolio.Text) & "," & iIdOper & "," & idOperacion & "," & VSiguiente &
                         "," & Val(txtPorcenProd.Text) & "," & Val(txtTotPza.Text) &
                         "," & fechamov2 & "," & NumeroSql(dgvAsignacion.Item(0, j).Value.ToString) &
                         "," & fechalab2 & "," & Val(txtMinJornadas.Text) & "," & Val(txtMinComida.Text) &
-                        ",'" & horaJ & "','" & dgvAsignacion.Item(8, j).Value.ToString.Trim.Replace("'", "''") & "'," & sMovOmitido & ",'" & horaJF &
-                        "'," & NumeroSql(dgvAsignacion.Item(9, j).Value.ToString) & "," & NumeroSql(dgvAsignacion.Item(10, j).Value.ToString) & ")")
-                        ' Column 11 is set to "1" only after the insert call has returned.
-                        dgvAsignacion.Item(11, j).Value = "1"
+                        ",'" & horaJ & "','" & dgvAsignacion.Item(6, j).Value.ToString.Trim.Replace("'", "''") & "'," & sMovOmitido & ",'" & horaJF &
+                        "'," & NumeroSql(dgvAsignacion.Item(13, j).Value.ToString) & "," & NumeroSql(dgvAsignacion.Item(14, j).Value.ToString) & ")")
+                        ' Column 8 is set to "1" only after the insert call has returned.
+                        dgvAsignacion.Item(8, j).Value = "1"
                     Else
                         'Grabado parcialmente, solo actualiza horario
                         iClsManttoTablas.operacion("UPDATE tblcapturaoper set fechatra =" & fechalab2 _

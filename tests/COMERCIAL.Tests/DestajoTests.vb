@@ -57,12 +57,9 @@ Public Class DestajoTests
         End Try
     End Sub
 
-    ' FrmGen22 no tenía InitializeComponent: se abre con su diseño, sus ayudantes y el folio que
-    ' sigue al último capturado.
-    <Fact>
-    Public Sub AsignacionDeCuponesAbreConElFolioSiguiente()
-        AbreEmpresaDemo()
-        ' Minutos de comida (661) y de jornada (663) del día, de la configuración de destajos.
+    ' Minutos de comida (661) y de jornada (663) del día, de la configuración de destajos, mientras
+    ' abre la forma.
+    Private Shared Function AbreAsignacion() As FrmGen22
         Dim dia As String = {"DOMINGO", "LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO"}(CInt(Now.DayOfWeek))
         Dim agregados As New List(Of Integer)
         For Each tipo As Integer In {661, 663}
@@ -71,7 +68,6 @@ Public Class DestajoTests
                 agregados.Add(tipo)
             End If
         Next
-        Dim ultimo As String = New CLSdevuelveDts().DevuelveValor("max(folio) folio", "tblcapturaoper", "", "S").Trim
         Dim frm As New FrmGen22
         Try
             frm.Show()
@@ -80,6 +76,16 @@ Public Class DestajoTests
                 Sql("DELETE FROM tblconfiguraciontk WHERE ident=9130 AND ctipodoc=@p0", tipo)
             Next
         End Try
+        Return frm
+    End Function
+
+    ' FrmGen22 no tenía InitializeComponent: se abre con su diseño, sus ayudantes y el folio que
+    ' sigue al último capturado.
+    <Fact>
+    Public Sub AsignacionDeCuponesAbreConElFolioSiguiente()
+        AbreEmpresaDemo()
+        Dim ultimo As String = New CLSdevuelveDts().DevuelveValor("max(folio) folio", "tblcapturaoper", "", "S").Trim
+        Dim frm As FrmGen22 = AbreAsignacion()
         Dim esperado As Integer = If(ultimo = "NULL" OrElse ultimo = "", 1, CInt(ultimo) + 1)
         Assert.Equal(esperado.ToString, CType(Campo(frm, "txtFolio"), TextBox).Text)
         Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
@@ -88,6 +94,37 @@ Public Class DestajoTests
         Assert.Equal(11, CType(Campo(frm, "lblDst1"), List(Of Label)).Count)
         Dim jornada As Double = CDbl(CType(Campo(frm, "txtMinJornadas"), TextBox).Text) - CDbl(CType(Campo(frm, "txtMinComida"), TextBox).Text)
         Assert.Equal(jornada, CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text))
+    End Sub
+
+    ' Grabar lee cada cupón escaneado como lo agrega la captura (fecha de movimiento en la columna 11,
+    ' de trabajo en la 12, estatus "0" en la 8) y graba los dos en tblcapturaoper.
+    <Fact>
+    Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
+        AbreEmpresaDemo()
+        EnCulturaMx(
+            Sub()
+                Dim avisos As New List(Of String)
+                Using t As Timer = CierraAvisos(avisos), frm As FrmGen22 = AbreAsignacion()
+                    Dim folio As String = CType(Campo(frm, "txtFolio"), TextBox).Text
+                    Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
+                    asignacion.Rows.Clear()
+                    For Each cupon As Integer In {9221, 9222}
+                        asignacion.Rows.Add(cupon, "CB" & cupon, "PT001", "COSTURA", 10, 1, "08:15:00 a. m.", "A9", "0", "C", 12, "14/12/2026", "15/12/2026", 2.5, 15, 9220)
+                    Next
+                    Try
+                        Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                        Assert.Empty(avisos)
+                        Dim dt As DataTable = Sql("SELECT cupones, fecha, fechatra, cost_act, minu_act FROM tblcapturaoper WHERE folio=@p0 ORDER BY cupones", CInt(folio))
+                        Assert.Equal(2, dt.Rows.Count)
+                        Assert.Equal(New Date(2026, 12, 14), CDate(dt.Rows(1)("fecha")).Date)
+                        Assert.Equal(New Date(2026, 12, 15), CDate(dt.Rows(1)("fechatra")).Date)
+                        Assert.Equal(15.0, CDbl(dt.Rows(0)("minu_act")))
+                        Assert.Equal("1", asignacion.Item(8, 1).Value)
+                    Finally
+                        Sql("DELETE FROM tblcapturaoper WHERE folio=@p0", CInt(folio))
+                    End Try
+                End Using
+            End Sub)
     End Sub
 
     ' La celda del clic en la rejilla de la etiqueta es la que Supr borra (FrmEti01_KeyDown lee

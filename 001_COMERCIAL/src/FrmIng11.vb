@@ -169,28 +169,28 @@ Public Class FrmIng11
         ICLSLlenaControl.Mensaje(LblInfo, PictureBox2, "", 1)
     End Sub
     Private Sub txtClave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtClave.KeyPress
-        ICLSLlenaControl.Letras(e, txtClave, 0)
+        ICLSLlenaControl.Letras(e, txtClave, 100)
     End Sub
 
     Private Sub txtDescrip_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDescrip.GotFocus
         ICLSLlenaControl.Mensaje(LblInfo, PictureBox2, "", 4)
     End Sub
     Private Sub txtDescrip_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescrip.KeyPress
-        ICLSLlenaControl.Letras(e, txtDescrip, 2)
+        ICLSLlenaControl.Letras(e, txtDescrip, 100)
     End Sub
 
     Private Sub txtValInef_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValInef.GotFocus
         ICLSLlenaControl.Mensaje(LblInfo, PictureBox2, "", 2)
     End Sub
     Private Sub txtValInef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValInef.KeyPress
-        ICLSLlenaControl.numeros(e, txtValInef, 0, 5)
+        ICLSLlenaControl.numeros(e, txtValInef, 19, 5)
     End Sub
 
     Private Sub txtmerma_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmerma.GotFocus
         ICLSLlenaControl.Mensaje(LblInfo, PictureBox2, "", 1)
     End Sub
     Private Sub txtmerma_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtmerma.KeyPress
-        ICLSLlenaControl.numeros(e, txtmerma, 1, 2)
+        ICLSLlenaControl.numeros(e, txtmerma, 19, 2)
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
@@ -356,7 +356,7 @@ Public Class FrmIng11
 
     Private Sub DgvProceso_SelectionChanged(sender As Object, e As EventArgs) Handles DgvProceso.SelectionChanged
         ' With two rows or fewer, selection does not load the fields and switches to insert mode.
-        If DgvProceso.RowCount > 2 Then
+        If DgvProceso.RowCount > 2 AndAlso DgvProceso.CurrentRow IsNot Nothing Then
             txtClave.Text = DgvProceso(0, DgvProceso.CurrentRow.Index).Value.ToString.Trim
             txtDescrip.Text = DgvProceso(1, DgvProceso.CurrentRow.Index).Value.ToString.Trim
             ' Mid drops the trailing "%" but keeps any leading spaces, e.g. "  5.00%" becomes "
@@ -414,7 +414,7 @@ Public Class FrmIng11
             If DgvProceso.RowCount > 0 Then
                 ' A disabled key box means an existing row is loaded. Its fields are compared with
                 ' the grid row to detect unsaved edits.
-                If txtClave.Text <> "" And txtClave.Enabled = False Then
+                If txtClave.Text <> "" And txtClave.Enabled = False AndAlso DgvProceso.CurrentRow IsNot Nothing Then
                     If txtDescrip.Text <> DgvProceso(1, DgvProceso.CurrentRow.Index).Value.ToString.Trim Or _
                      txtValInef.Text <> Mid(DgvProceso(2, DgvProceso.CurrentRow.Index).Value, 1, DgvProceso(2, DgvProceso.CurrentRow.Index).Value.ToString.Length - 1) Or _
                      txtmerma.Text <> Mid(DgvProceso(3, DgvProceso.CurrentRow.Index).Value, 1, DgvProceso(3, DgvProceso.CurrentRow.Index).Value.ToString.Length - 1) Or _

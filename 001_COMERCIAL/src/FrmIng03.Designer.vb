@@ -268,7 +268,6 @@ Partial Class FrmIng03
         Me.GroupBox1.Controls.Add(Me.Panel6)
         Me.GroupBox1.Controls.Add(Me.Panel5)
         Me.GroupBox1.Controls.Add(Me.Panel3)
-        Me.GroupBox1.Controls.Add(Me.Panel4)
         Me.GroupBox1.Controls.Add(Me.CmbEstado)
         Me.GroupBox1.Controls.Add(Me.CmbPropiedad)
         Me.GroupBox1.Controls.Add(Me.Label8)
@@ -288,6 +287,7 @@ Partial Class FrmIng03
         Me.GroupBox1.Controls.Add(Me.TxbPropiedad)
         Me.GroupBox1.Controls.Add(Me.BtnAgregar)
         Me.GroupBox1.Controls.Add(Me.mskTxtCod)
+        Me.GroupBox1.Controls.Add(Me.Panel4)
         Me.GroupBox1.Location = New System.Drawing.Point(11, 70)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(837, 113)
@@ -562,10 +562,10 @@ Partial Class FrmIng03
         '
         Me.mskTxtCod.BackColor = System.Drawing.SystemColors.Control
         Me.mskTxtCod.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.mskTxtCod.Location = New System.Drawing.Point(-240, -506)
+        Me.mskTxtCod.Location = New System.Drawing.Point(262, 30)
         Me.mskTxtCod.Mask = ">AAA->AAA-999-99"
         Me.mskTxtCod.Name = "mskTxtCod"
-        Me.mskTxtCod.Size = New System.Drawing.Size(707, 21)
+        Me.mskTxtCod.Size = New System.Drawing.Size(164, 21)
         Me.mskTxtCod.TabIndex = 9
         '
         'Panel1
@@ -573,8 +573,8 @@ Partial Class FrmIng03
         Me.Panel1.BackColor = System.Drawing.Color.Transparent
         Me.Panel1.BackgroundImage = My.Resources.Resources.BarraI
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Panel1.Controls.Add(Me.imgInfo)
         Me.Panel1.Controls.Add(Me.LblInfo)
+        Me.Panel1.Controls.Add(Me.imgInfo)
         Me.Panel1.Location = New System.Drawing.Point(0, 28)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(849, 23)

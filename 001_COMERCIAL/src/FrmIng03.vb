@@ -192,7 +192,7 @@ Public Class FrmIng03
     ''' an INSERT.
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        iclsLlenaControl.limpiarControl(Me, False)
+        iclsLlenaControl.limpiarControl(Me, True)
         mskTxtCod.Enabled = True
         TxbCodigo.Enabled = False
         TxbCavidad.Text = "1"
@@ -298,7 +298,7 @@ Public Class FrmIng03
     ''' locking the key. The column order comes from the grid's column list.
     ''' </summary>
     Private Sub DgvMoldes_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DgvMoldes.SelectionChanged
-        If DgvMoldes.RowCount > 0 Then
+        If DgvMoldes.RowCount > 0 AndAlso DgvMoldes.CurrentRow IsNot Nothing Then
             txtClave.Text = DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(0).Value.ToString.Trim
             TxbNombre.Text = DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(1).Value.ToString.Trim
             TxbCavidad.Text = DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(2).Value.ToString.Trim
@@ -307,9 +307,9 @@ Public Class FrmIng03
             TxbObserv.Text = DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(7).Value.ToString.Trim
             ' The combos are set by looking each id up from the text shown in the grid. Two
             ' entries with the same text cannot be told apart.
-            Me.CmbEstado.SelectedValue = iclsdevuelveDts.DevuelveValor("ident", "tblconceptostk", "WHERE CtipoDoc =30 and descrip='" & Texto(DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(5).Value.ToString.Trim) & "'", "S")
+            Me.CmbEstado.SelectedValue = CDec(iclsdevuelveDts.DevuelveValor("ident", "tblconceptostk", "WHERE CtipoDoc =30 and descrip='" & Texto(DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(5).Value.ToString.Trim) & "'", "S"))
             Me.CmbProceso.SelectedValue = iclsdevuelveDts.DevuelveValor("clave", "procesos", "WHERE Nombre='" & Texto(DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(6).Value.ToString.Trim) & "'", "S")
-            CmbPropiedad.SelectedValue = iclsdevuelveDts.DevuelveValor("Ident", "tblconceptostk", "WHERE Ctipodoc=91 AND Clave='" & Texto(DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(8).Value.ToString.Trim) & "'", "S")
+            CmbPropiedad.SelectedValue = CDec(iclsdevuelveDts.DevuelveValor("Ident", "tblconceptostk", "WHERE Ctipodoc=91 AND Clave='" & Texto(DgvMoldes.Rows(DgvMoldes.CurrentRow.Index).Cells(8).Value.ToString.Trim) & "'", "S"))
             txtClave.Enabled = False
             mskTxtCod.Enabled = True
 

@@ -97,6 +97,7 @@ Public Class FrmIng02
                     Else
                         iclsManttoTablas.operacion("UPDATE maquinas SET Estado =1 WHERE clave = '" & clave & "'")
                         llenagrid()
+                        DgvMaquinas.CurrentCell = DgvMaquinas.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = clave).Cells(0)
                     End If
                 End If
             Else
@@ -147,10 +148,10 @@ Public Class FrmIng02
         baja()
     End Sub
     Private Sub TxbClave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtClave.KeyPress
-        iclsLlenaControl.Letras(e, TxtClave, 1)
+        iclsLlenaControl.Letras(e, TxtClave, 100)
     End Sub
     Private Sub TxbNombre_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtNombre.KeyPress
-        iclsLlenaControl.Letras(e, TxtNombre, 2)
+        iclsLlenaControl.Letras(e, TxtNombre, 100)
     End Sub
     Private Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstSalir.Click
         Close()
@@ -192,6 +193,7 @@ Public Class FrmIng02
 
         iclsManttoTablas.operacion("UPDATE maquinas SET Estado=0 WHERE clave = '" & clave & "'")
         llenagrid()
+        DgvMaquinas.CurrentCell = DgvMaquinas.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = clave).Cells(0)
     End Sub
     Private Sub FrmIng02_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try

@@ -255,9 +255,9 @@ Partial Class FrmCos01
         Me.pnlOpciones.BackgroundImage = My.Resources.Resources.BarraM
         Me.pnlOpciones.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlOpciones.Controls.Add(Me.ToolStrip1)
-        Me.pnlOpciones.Location = New System.Drawing.Point(-1, 1)
+        Me.pnlOpciones.Location = New System.Drawing.Point(0, 0)
         Me.pnlOpciones.Name = "pnlOpciones"
-        Me.pnlOpciones.Size = New System.Drawing.Size(793, 30)
+        Me.pnlOpciones.Size = New System.Drawing.Size(870, 30)
         Me.pnlOpciones.TabIndex = 0
         '
         'ToolStrip1
@@ -414,9 +414,9 @@ Partial Class FrmCos01
         Me.pnlMsg.Controls.Add(Me.Button1)
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(693, 89)
+        Me.pnlMsg.Location = New System.Drawing.Point(0, 510)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(173, 217)
+        Me.pnlMsg.Size = New System.Drawing.Size(870, 28)
         Me.pnlMsg.TabIndex = 84
         '
         'Button1
@@ -434,9 +434,9 @@ Partial Class FrmCos01
         Me.picMensajes.BackColor = System.Drawing.Color.Transparent
         Me.picMensajes.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.picMensajes.Image = My.Resources.Resources.loading
-        Me.picMensajes.Location = New System.Drawing.Point(711, 87)
+        Me.picMensajes.Location = New System.Drawing.Point(6, 5)
         Me.picMensajes.Name = "picMensajes"
-        Me.picMensajes.Size = New System.Drawing.Size(134, 47)
+        Me.picMensajes.Size = New System.Drawing.Size(18, 18)
         Me.picMensajes.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.picMensajes.TabIndex = 12
         Me.picMensajes.TabStop = False
@@ -447,7 +447,7 @@ Partial Class FrmCos01
         Me.LblInfo.BackColor = System.Drawing.Color.Transparent
         Me.LblInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblInfo.ForeColor = System.Drawing.Color.Tomato
-        Me.LblInfo.Location = New System.Drawing.Point(-32, -45)
+        Me.LblInfo.Location = New System.Drawing.Point(28, 8)
         Me.LblInfo.Name = "LblInfo"
         Me.LblInfo.Size = New System.Drawing.Size(2, 18)
         Me.LblInfo.TabIndex = 7
@@ -457,10 +457,10 @@ Partial Class FrmCos01
         '
         Me.TabCostos.Controls.Add(Me.TabPage1)
         Me.TabCostos.Controls.Add(Me.TabPage2)
-        Me.TabCostos.Location = New System.Drawing.Point(1, 57)
+        Me.TabCostos.Location = New System.Drawing.Point(1, 33)
         Me.TabCostos.Name = "TabCostos"
         Me.TabCostos.SelectedIndex = 0
-        Me.TabCostos.Size = New System.Drawing.Size(865, 291)
+        Me.TabCostos.Size = New System.Drawing.Size(865, 345)
         Me.TabCostos.TabIndex = 85
         '
         'TabPage1
@@ -477,7 +477,7 @@ Partial Class FrmCos01
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(857, 265)
+        Me.TabPage1.Size = New System.Drawing.Size(857, 319)
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = "Costo Estandar"
         Me.TabPage1.UseVisualStyleBackColor = True
@@ -563,9 +563,9 @@ Partial Class FrmCos01
         Me.Panel7.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel7.Controls.Add(Me.lblMatEmp)
-        Me.Panel7.Location = New System.Drawing.Point(640, 215)
+        Me.Panel7.Location = New System.Drawing.Point(573, 78)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(213, 22)
+        Me.Panel7.Size = New System.Drawing.Size(280, 22)
         Me.Panel7.TabIndex = 7675
         '
         'lblMatEmp
@@ -574,7 +574,7 @@ Partial Class FrmCos01
         Me.lblMatEmp.BackColor = System.Drawing.Color.Transparent
         Me.lblMatEmp.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMatEmp.ForeColor = System.Drawing.Color.Peru
-        Me.lblMatEmp.Location = New System.Drawing.Point(13, 4)
+        Me.lblMatEmp.Location = New System.Drawing.Point(5, 4)
         Me.lblMatEmp.Name = "lblMatEmp"
         Me.lblMatEmp.Size = New System.Drawing.Size(184, 15)
         Me.lblMatEmp.TabIndex = 1
@@ -587,9 +587,9 @@ Partial Class FrmCos01
         Me.Panel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel6.Controls.Add(Me.lblMatPri)
-        Me.Panel6.Location = New System.Drawing.Point(961, 169)
+        Me.Panel6.Location = New System.Drawing.Point(288, 78)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(213, 24)
+        Me.Panel6.Size = New System.Drawing.Size(280, 22)
         Me.Panel6.TabIndex = 7673
         '
         'lblMatPri
@@ -598,7 +598,7 @@ Partial Class FrmCos01
         Me.lblMatPri.BackColor = System.Drawing.Color.Transparent
         Me.lblMatPri.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMatPri.ForeColor = System.Drawing.Color.Peru
-        Me.lblMatPri.Location = New System.Drawing.Point(8, 13)
+        Me.lblMatPri.Location = New System.Drawing.Point(5, 4)
         Me.lblMatPri.Name = "lblMatPri"
         Me.lblMatPri.Size = New System.Drawing.Size(199, 15)
         Me.lblMatPri.TabIndex = 1
@@ -611,9 +611,9 @@ Partial Class FrmCos01
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.lblComponentes)
-        Me.Panel1.Location = New System.Drawing.Point(1141, 214)
+        Me.Panel1.Location = New System.Drawing.Point(3, 78)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(226, 25)
+        Me.Panel1.Size = New System.Drawing.Size(280, 22)
         Me.Panel1.TabIndex = 7674
         '
         'lblComponentes
@@ -622,7 +622,7 @@ Partial Class FrmCos01
         Me.lblComponentes.BackColor = System.Drawing.Color.Transparent
         Me.lblComponentes.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblComponentes.ForeColor = System.Drawing.Color.Peru
-        Me.lblComponentes.Location = New System.Drawing.Point(1, 5)
+        Me.lblComponentes.Location = New System.Drawing.Point(5, 4)
         Me.lblComponentes.Name = "lblComponentes"
         Me.lblComponentes.Size = New System.Drawing.Size(178, 15)
         Me.lblComponentes.TabIndex = 1
@@ -654,7 +654,7 @@ Partial Class FrmCos01
         DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvEmpaque.DefaultCellStyle = DataGridViewCellStyle5
-        Me.dgvEmpaque.Location = New System.Drawing.Point(-530, 501)
+        Me.dgvEmpaque.Location = New System.Drawing.Point(573, 100)
         Me.dgvEmpaque.Name = "dgvEmpaque"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Control
@@ -666,7 +666,7 @@ Partial Class FrmCos01
         Me.dgvEmpaque.RowHeadersDefaultCellStyle = DataGridViewCellStyle6
         Me.dgvEmpaque.RowHeadersVisible = False
         Me.dgvEmpaque.RowHeadersWidth = 25
-        Me.dgvEmpaque.Size = New System.Drawing.Size(867, 141)
+        Me.dgvEmpaque.Size = New System.Drawing.Size(280, 195)
         Me.dgvEmpaque.TabIndex = 7672
         '
         'cME01
@@ -749,7 +749,7 @@ Partial Class FrmCos01
         DataGridViewCellStyle12.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvMateriaPrima.DefaultCellStyle = DataGridViewCellStyle12
-        Me.dgvMateriaPrima.Location = New System.Drawing.Point(86, -200)
+        Me.dgvMateriaPrima.Location = New System.Drawing.Point(288, 100)
         Me.dgvMateriaPrima.Name = "dgvMateriaPrima"
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle13.BackColor = System.Drawing.SystemColors.Control
@@ -761,7 +761,7 @@ Partial Class FrmCos01
         Me.dgvMateriaPrima.RowHeadersDefaultCellStyle = DataGridViewCellStyle13
         Me.dgvMateriaPrima.RowHeadersVisible = False
         Me.dgvMateriaPrima.RowHeadersWidth = 30
-        Me.dgvMateriaPrima.Size = New System.Drawing.Size(867, 32)
+        Me.dgvMateriaPrima.Size = New System.Drawing.Size(280, 195)
         Me.dgvMateriaPrima.TabIndex = 7671
         '
         'cMP01
@@ -844,7 +844,7 @@ Partial Class FrmCos01
         DataGridViewCellStyle19.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle19.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DgvComponentes.DefaultCellStyle = DataGridViewCellStyle19
-        Me.DgvComponentes.Location = New System.Drawing.Point(239, -252)
+        Me.DgvComponentes.Location = New System.Drawing.Point(3, 100)
         Me.DgvComponentes.Name = "DgvComponentes"
         DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle20.BackColor = System.Drawing.SystemColors.Control
@@ -856,7 +856,7 @@ Partial Class FrmCos01
         Me.DgvComponentes.RowHeadersDefaultCellStyle = DataGridViewCellStyle20
         Me.DgvComponentes.RowHeadersVisible = False
         Me.DgvComponentes.RowHeadersWidth = 7
-        Me.DgvComponentes.Size = New System.Drawing.Size(1173, 345)
+        Me.DgvComponentes.Size = New System.Drawing.Size(280, 195)
         Me.DgvComponentes.TabIndex = 7669
         '
         'DataGridViewTextBoxColumn1
@@ -962,16 +962,16 @@ Partial Class FrmCos01
         Me.EncProducto.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.EncProducto.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.EncProducto.Controls.Add(Me.Label1)
-        Me.EncProducto.Location = New System.Drawing.Point(454, 127)
+        Me.EncProducto.Location = New System.Drawing.Point(3, 298)
         Me.EncProducto.Name = "EncProducto"
-        Me.EncProducto.Size = New System.Drawing.Size(403, 17)
+        Me.EncProducto.Size = New System.Drawing.Size(850, 17)
         Me.EncProducto.TabIndex = 7677
         '
         'Label1
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Location = New System.Drawing.Point(-58, 0)
+        Me.Label1.Location = New System.Drawing.Point(2, 1)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(60, 13)
         Me.Label1.TabIndex = 5
@@ -991,9 +991,9 @@ Partial Class FrmCos01
         Me.pnlBuscaProd.Controls.Add(Me.cmdF3P)
         Me.pnlBuscaProd.Controls.Add(Me.txtCodigoP)
         Me.pnlBuscaProd.Controls.Add(Me.Label21)
-        Me.pnlBuscaProd.Location = New System.Drawing.Point(-122, -46)
+        Me.pnlBuscaProd.Location = New System.Drawing.Point(3, 3)
         Me.pnlBuscaProd.Name = "pnlBuscaProd"
-        Me.pnlBuscaProd.Size = New System.Drawing.Size(983, 14)
+        Me.pnlBuscaProd.Size = New System.Drawing.Size(850, 72)
         Me.pnlBuscaProd.TabIndex = 7663
         '
         'GroupBox4
@@ -1002,16 +1002,16 @@ Partial Class FrmCos01
         Me.GroupBox4.Controls.Add(Me.rdbVariable)
         Me.GroupBox4.Controls.Add(Me.rdbEstructura)
         Me.GroupBox4.Controls.Add(Me.Label9)
-        Me.GroupBox4.Location = New System.Drawing.Point(537, -39)
+        Me.GroupBox4.Location = New System.Drawing.Point(150, 28)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(443, 23)
+        Me.GroupBox4.Size = New System.Drawing.Size(443, 40)
         Me.GroupBox4.TabIndex = 7688
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Merma de materia prima"
         '
         'txtPorVariable
         '
-        Me.txtPorVariable.Location = New System.Drawing.Point(906, -59)
+        Me.txtPorVariable.Location = New System.Drawing.Point(250, 13)
         Me.txtPorVariable.Name = "txtPorVariable"
         Me.txtPorVariable.Size = New System.Drawing.Size(82, 19)
         Me.txtPorVariable.TabIndex = 7683
@@ -1022,7 +1022,7 @@ Partial Class FrmCos01
         'rdbVariable
         '
         Me.rdbVariable.AutoSize = True
-        Me.rdbVariable.Location = New System.Drawing.Point(576, -56)
+        Me.rdbVariable.Location = New System.Drawing.Point(150, 15)
         Me.rdbVariable.Name = "rdbVariable"
         Me.rdbVariable.Size = New System.Drawing.Size(23, 17)
         Me.rdbVariable.TabIndex = 7684
@@ -1034,7 +1034,7 @@ Partial Class FrmCos01
         'rdbEstructura
         '
         Me.rdbEstructura.AutoSize = True
-        Me.rdbEstructura.Location = New System.Drawing.Point(239, -44)
+        Me.rdbEstructura.Location = New System.Drawing.Point(10, 15)
         Me.rdbEstructura.Name = "rdbEstructura"
         Me.rdbEstructura.Size = New System.Drawing.Size(97, 17)
         Me.rdbEstructura.TabIndex = 1
@@ -1045,9 +1045,9 @@ Partial Class FrmCos01
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(3, -12)
+        Me.Label9.Location = New System.Drawing.Point(340, 17)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(433, 13)
+        Me.Label9.Size = New System.Drawing.Size(100, 13)
         Me.Label9.TabIndex = 1
         '
         'Label4
@@ -1055,7 +1055,7 @@ Partial Class FrmCos01
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.Color.Transparent
         Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label4.Location = New System.Drawing.Point(310, -34)
+        Me.Label4.Location = New System.Drawing.Point(5, 37)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(49, 13)
         Me.Label4.TabIndex = 1225
@@ -1064,9 +1064,9 @@ Partial Class FrmCos01
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(114, -250)
+        Me.Panel4.Location = New System.Drawing.Point(0, 30)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(508, 300)
+        Me.Panel4.Size = New System.Drawing.Size(850, 1)
         Me.Panel4.TabIndex = 8
         '
         'txtNombreP
@@ -1074,16 +1074,16 @@ Partial Class FrmCos01
         Me.txtNombreP.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtNombreP.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.txtNombreP.Enabled = False
-        Me.txtNombreP.Location = New System.Drawing.Point(83, -241)
+        Me.txtNombreP.Location = New System.Drawing.Point(315, 5)
         Me.txtNombreP.Name = "txtNombreP"
         Me.txtNombreP.Size = New System.Drawing.Size(527, 17)
         Me.txtNombreP.TabIndex = 45
         '
         'txtCantidad
         '
-        Me.txtCantidad.Location = New System.Drawing.Point(35, -170)
+        Me.txtCantidad.Location = New System.Drawing.Point(55, 34)
         Me.txtCantidad.Name = "txtCantidad"
-        Me.txtCantidad.Size = New System.Drawing.Size(35, 19)
+        Me.txtCantidad.Size = New System.Drawing.Size(80, 19)
         Me.txtCantidad.TabIndex = 3
         Me.txtCantidad.Text = "0"
         Me.txtCantidad.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
@@ -1091,9 +1091,9 @@ Partial Class FrmCos01
         'Panel5
         '
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel5.Location = New System.Drawing.Point(635, -244)
+        Me.Panel5.Location = New System.Drawing.Point(0, 70)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(304, 22)
+        Me.Panel5.Size = New System.Drawing.Size(850, 1)
         Me.Panel5.TabIndex = 7686
         '
         'Label3
@@ -1101,7 +1101,7 @@ Partial Class FrmCos01
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label3.Location = New System.Drawing.Point(-33, -267)
+        Me.Label3.Location = New System.Drawing.Point(262, 8)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(51, 13)
         Me.Label3.TabIndex = 0
@@ -1114,7 +1114,7 @@ Partial Class FrmCos01
         Me.cmdF3P.ForeColor = System.Drawing.SystemColors.WindowText
         Me.cmdF3P.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.cmdF3P.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdF3P.Location = New System.Drawing.Point(129, -296)
+        Me.cmdF3P.Location = New System.Drawing.Point(210, 3)
         Me.cmdF3P.Name = "cmdF3P"
         Me.cmdF3P.Size = New System.Drawing.Size(44, 23)
         Me.cmdF3P.TabIndex = 5
@@ -1127,9 +1127,9 @@ Partial Class FrmCos01
         Me.txtCodigoP.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCodigoP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtCodigoP.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCodigoP.Location = New System.Drawing.Point(229, -297)
+        Me.txtCodigoP.Location = New System.Drawing.Point(55, 5)
         Me.txtCodigoP.Name = "txtCodigoP"
-        Me.txtCodigoP.Size = New System.Drawing.Size(364, 18)
+        Me.txtCodigoP.Size = New System.Drawing.Size(150, 18)
         Me.txtCodigoP.TabIndex = 2
         '
         'Label21
@@ -1137,7 +1137,7 @@ Partial Class FrmCos01
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label21.Location = New System.Drawing.Point(-5, -290)
+        Me.Label21.Location = New System.Drawing.Point(5, 8)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(40, 13)
         Me.Label21.TabIndex = 1157
@@ -1150,7 +1150,7 @@ Partial Class FrmCos01
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage2.Size = New System.Drawing.Size(857, 265)
+        Me.TabPage2.Size = New System.Drawing.Size(857, 319)
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = "Costo Real"
         Me.TabPage2.UseVisualStyleBackColor = True
@@ -1167,9 +1167,9 @@ Partial Class FrmCos01
         Me.GroupBox1.Controls.Add(Me.Label6)
         Me.GroupBox1.Controls.Add(Me.CmbOrdPro)
         Me.GroupBox1.Controls.Add(Me.Label5)
-        Me.GroupBox1.Location = New System.Drawing.Point(239, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(3, 3)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(625, 47)
+        Me.GroupBox1.Size = New System.Drawing.Size(850, 47)
         Me.GroupBox1.TabIndex = 7
         Me.GroupBox1.TabStop = False
         '
@@ -1180,9 +1180,9 @@ Partial Class FrmCos01
         Me.CmbOrd2.DisplayMember = "lote"
         Me.CmbOrd2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CmbOrd2.FormattingEnabled = True
-        Me.CmbOrd2.Location = New System.Drawing.Point(835, -32)
+        Me.CmbOrd2.Location = New System.Drawing.Point(265, 17)
         Me.CmbOrd2.Name = "CmbOrd2"
-        Me.CmbOrd2.Size = New System.Drawing.Size(193, 21)
+        Me.CmbOrd2.Size = New System.Drawing.Size(122, 21)
         Me.CmbOrd2.TabIndex = 4672
         Me.CmbOrd2.Visible = False
         '
@@ -1192,7 +1192,7 @@ Partial Class FrmCos01
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label11.Location = New System.Drawing.Point(908, -8)
+        Me.Label11.Location = New System.Drawing.Point(245, 20)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(22, 13)
         Me.Label11.TabIndex = 7
@@ -1202,7 +1202,7 @@ Partial Class FrmCos01
         'ChkRango
         '
         Me.ChkRango.AutoSize = True
-        Me.ChkRango.Location = New System.Drawing.Point(831, 14)
+        Me.ChkRango.Location = New System.Drawing.Point(395, 19)
         Me.ChkRango.Name = "ChkRango"
         Me.ChkRango.Size = New System.Drawing.Size(58, 17)
         Me.ChkRango.TabIndex = 7663
@@ -1212,7 +1212,7 @@ Partial Class FrmCos01
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(977, 65)
+        Me.Label7.Location = New System.Drawing.Point(705, 20)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(61, 13)
         Me.Label7.TabIndex = 275
@@ -1221,32 +1221,32 @@ Partial Class FrmCos01
         'dtpFechaCorte
         '
         Me.dtpFechaCorte.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaCorte.Location = New System.Drawing.Point(1352, -118)
+        Me.dtpFechaCorte.Location = New System.Drawing.Point(765, 17)
         Me.dtpFechaCorte.Name = "dtpFechaCorte"
-        Me.dtpFechaCorte.Size = New System.Drawing.Size(90, 20)
+        Me.dtpFechaCorte.Size = New System.Drawing.Size(80, 20)
         Me.dtpFechaCorte.TabIndex = 306
         '
         'TxtUnid
         '
         Me.TxtUnid.Enabled = False
-        Me.TxtUnid.Location = New System.Drawing.Point(651, 25)
+        Me.TxtUnid.Location = New System.Drawing.Point(640, 17)
         Me.TxtUnid.Name = "TxtUnid"
-        Me.TxtUnid.Size = New System.Drawing.Size(89, 19)
+        Me.TxtUnid.Size = New System.Drawing.Size(60, 19)
         Me.TxtUnid.TabIndex = 7668
         Me.TxtUnid.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txtTotalProd
         '
-        Me.txtTotalProd.Location = New System.Drawing.Point(942, 12)
+        Me.txtTotalProd.Location = New System.Drawing.Point(555, 17)
         Me.txtTotalProd.Name = "txtTotalProd"
-        Me.txtTotalProd.Size = New System.Drawing.Size(1049, 20)
+        Me.txtTotalProd.Size = New System.Drawing.Size(80, 20)
         Me.txtTotalProd.TabIndex = 79
         Me.txtTotalProd.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(-512, 8)
+        Me.Label6.Location = New System.Drawing.Point(460, 20)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(91, 13)
         Me.Label6.TabIndex = 8
@@ -1259,7 +1259,7 @@ Partial Class FrmCos01
         Me.CmbOrdPro.DisplayMember = "lote"
         Me.CmbOrdPro.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CmbOrdPro.FormattingEnabled = True
-        Me.CmbOrdPro.Location = New System.Drawing.Point(-514, 25)
+        Me.CmbOrdPro.Location = New System.Drawing.Point(115, 17)
         Me.CmbOrdPro.Name = "CmbOrdPro"
         Me.CmbOrdPro.Size = New System.Drawing.Size(122, 21)
         Me.CmbOrdPro.TabIndex = 95
@@ -1270,7 +1270,7 @@ Partial Class FrmCos01
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label5.Location = New System.Drawing.Point(-618, 25)
+        Me.Label5.Location = New System.Drawing.Point(5, 20)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(106, 13)
         Me.Label5.TabIndex = 7654
@@ -1280,9 +1280,9 @@ Partial Class FrmCos01
         '
         Me.GroupBox7.Controls.Add(Me.dtvPlanea)
         Me.GroupBox7.Controls.Add(Me.Panel8)
-        Me.GroupBox7.Location = New System.Drawing.Point(243, -226)
+        Me.GroupBox7.Location = New System.Drawing.Point(3, 53)
         Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Size = New System.Drawing.Size(1059, 371)
+        Me.GroupBox7.Size = New System.Drawing.Size(850, 260)
         Me.GroupBox7.TabIndex = 310
         Me.GroupBox7.TabStop = False
         '
@@ -1326,7 +1326,7 @@ Partial Class FrmCos01
         Me.dtvPlanea.RowHeadersDefaultCellStyle = DataGridViewCellStyle31
         Me.dtvPlanea.RowHeadersVisible = False
         Me.dtvPlanea.RowHeadersWidth = 19
-        Me.dtvPlanea.Size = New System.Drawing.Size(1050, 348)
+        Me.dtvPlanea.Size = New System.Drawing.Size(840, 236)
         Me.dtvPlanea.TabIndex = 6496
         '
         'CcodigoMp
@@ -1388,7 +1388,7 @@ Partial Class FrmCos01
         Me.Panel8.Controls.Add(Me.Label10)
         Me.Panel8.Location = New System.Drawing.Point(5, 10)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(1045, 9)
+        Me.Panel8.Size = New System.Drawing.Size(840, 9)
         Me.Panel8.TabIndex = 6497
         '
         'Label10
@@ -1446,9 +1446,9 @@ Partial Class FrmCos01
         Me.GroupBox2.Controls.Add(Me.rdbCostotekno)
         Me.GroupBox2.Controls.Add(Me.rdbCostoAdmin)
         Me.GroupBox2.Controls.Add(Me.Label8)
-        Me.GroupBox2.Location = New System.Drawing.Point(-87, 529)
+        Me.GroupBox2.Location = New System.Drawing.Point(1, 380)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(297, 200)
+        Me.GroupBox2.Size = New System.Drawing.Size(560, 125)
         Me.GroupBox2.TabIndex = 93
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Costo de materia prima"
@@ -1456,7 +1456,7 @@ Partial Class FrmCos01
         'chkAsignado
         '
         Me.chkAsignado.AutoSize = True
-        Me.chkAsignado.Location = New System.Drawing.Point(633, 195)
+        Me.chkAsignado.Location = New System.Drawing.Point(10, 18)
         Me.chkAsignado.Name = "chkAsignado"
         Me.chkAsignado.Size = New System.Drawing.Size(354, 17)
         Me.chkAsignado.TabIndex = 42
@@ -1467,15 +1467,15 @@ Partial Class FrmCos01
         '
         Me.Panel2.BackColor = System.Drawing.SystemColors.ControlLight
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Location = New System.Drawing.Point(986, 176)
+        Me.Panel2.Location = New System.Drawing.Point(300, 40)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(278, 23)
+        Me.Panel2.Size = New System.Drawing.Size(1, 1)
         Me.Panel2.TabIndex = 46
         '
         'chkUltimo
         '
         Me.chkUltimo.AutoSize = True
-        Me.chkUltimo.Location = New System.Drawing.Point(1023, 181)
+        Me.chkUltimo.Location = New System.Drawing.Point(10, 40)
         Me.chkUltimo.Name = "chkUltimo"
         Me.chkUltimo.Size = New System.Drawing.Size(82, 17)
         Me.chkUltimo.TabIndex = 49
@@ -1485,7 +1485,7 @@ Partial Class FrmCos01
         'chkPromedio
         '
         Me.chkPromedio.AutoSize = True
-        Me.chkPromedio.Location = New System.Drawing.Point(1090, 165)
+        Me.chkPromedio.Location = New System.Drawing.Point(110, 40)
         Me.chkPromedio.Name = "chkPromedio"
         Me.chkPromedio.Size = New System.Drawing.Size(69, 17)
         Me.chkPromedio.TabIndex = 48
@@ -1497,7 +1497,7 @@ Partial Class FrmCos01
         Me.chkEstandar.AutoSize = True
         Me.chkEstandar.Checked = True
         Me.chkEstandar.CheckState = System.Windows.Forms.CheckState.Indeterminate
-        Me.chkEstandar.Location = New System.Drawing.Point(1281, 186)
+        Me.chkEstandar.Location = New System.Drawing.Point(210, 40)
         Me.chkEstandar.Name = "chkEstandar"
         Me.chkEstandar.Size = New System.Drawing.Size(65, 17)
         Me.chkEstandar.TabIndex = 47
@@ -1508,7 +1508,7 @@ Partial Class FrmCos01
         '
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label2.Location = New System.Drawing.Point(296, 209)
+        Me.Label2.Location = New System.Drawing.Point(10, 94)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(291, 15)
         Me.Label2.TabIndex = 40
@@ -1516,7 +1516,7 @@ Partial Class FrmCos01
         '
         'txtDecimal
         '
-        Me.txtDecimal.Location = New System.Drawing.Point(1045, 114)
+        Me.txtDecimal.Location = New System.Drawing.Point(305, 92)
         Me.txtDecimal.Name = "txtDecimal"
         Me.txtDecimal.Size = New System.Drawing.Size(27, 19)
         Me.txtDecimal.TabIndex = 28
@@ -1526,7 +1526,7 @@ Partial Class FrmCos01
         'dtpFecha
         '
         Me.dtpFecha.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFecha.Location = New System.Drawing.Point(237, 2)
+        Me.dtpFecha.Location = New System.Drawing.Point(440, 92)
         Me.dtpFecha.Name = "dtpFecha"
         Me.dtpFecha.Size = New System.Drawing.Size(97, 20)
         Me.dtpFecha.TabIndex = 7
@@ -1534,7 +1534,7 @@ Partial Class FrmCos01
         'rdbCostotekno
         '
         Me.rdbCostotekno.AutoSize = True
-        Me.rdbCostotekno.Location = New System.Drawing.Point(944, -2)
+        Me.rdbCostotekno.Location = New System.Drawing.Point(10, 65)
         Me.rdbCostotekno.Name = "rdbCostotekno"
         Me.rdbCostotekno.Size = New System.Drawing.Size(211, 17)
         Me.rdbCostotekno.TabIndex = 45
@@ -1545,7 +1545,7 @@ Partial Class FrmCos01
         '
         Me.rdbCostoAdmin.AutoSize = True
         Me.rdbCostoAdmin.Checked = True
-        Me.rdbCostoAdmin.Location = New System.Drawing.Point(949, 146)
+        Me.rdbCostoAdmin.Location = New System.Drawing.Point(230, 65)
         Me.rdbCostoAdmin.Name = "rdbCostoAdmin"
         Me.rdbCostoAdmin.Size = New System.Drawing.Size(306, 17)
         Me.rdbCostoAdmin.TabIndex = 44
@@ -1556,7 +1556,7 @@ Partial Class FrmCos01
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(-34, 31)
+        Me.Label8.Location = New System.Drawing.Point(340, 94)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(177, 13)
         Me.Label8.TabIndex = 36
@@ -1617,9 +1617,9 @@ Partial Class FrmCos01
         Me.GroupBox5.Controls.Add(Me.TextBox7)
         Me.GroupBox5.Controls.Add(Me.txtGastoOp)
         Me.GroupBox5.Controls.Add(Me.txtCostoProd)
-        Me.GroupBox5.Location = New System.Drawing.Point(1, -102)
+        Me.GroupBox5.Location = New System.Drawing.Point(565, 380)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(863, 112)
+        Me.GroupBox5.Size = New System.Drawing.Size(300, 60)
         Me.GroupBox5.TabIndex = 53
         Me.GroupBox5.TabStop = False
         '
@@ -1739,9 +1739,9 @@ Partial Class FrmCos01
         Me.GroupBox6.Controls.Add(Me.TextBox5)
         Me.GroupBox6.Controls.Add(Me.TextBox10)
         Me.GroupBox6.Controls.Add(Me.TextBox11)
-        Me.GroupBox6.Location = New System.Drawing.Point(-713, 189)
+        Me.GroupBox6.Location = New System.Drawing.Point(565, 442)
         Me.GroupBox6.Name = "GroupBox6"
-        Me.GroupBox6.Size = New System.Drawing.Size(1708, 351)
+        Me.GroupBox6.Size = New System.Drawing.Size(300, 63)
         Me.GroupBox6.TabIndex = 83
         Me.GroupBox6.TabStop = False
         '
@@ -1936,7 +1936,7 @@ Partial Class FrmCos01
         Me.pnlEstructura.Controls.Add(Me.GroupBox8)
         Me.pnlEstructura.Location = New System.Drawing.Point(-115, -4)
         Me.pnlEstructura.Name = "pnlEstructura"
-        Me.pnlEstructura.Size = New System.Drawing.Size(2911, 131)
+        Me.pnlEstructura.Size = New System.Drawing.Size(600, 131)
         Me.pnlEstructura.TabIndex = 7662
         Me.pnlEstructura.Visible = False
         '
@@ -1947,7 +1947,7 @@ Partial Class FrmCos01
         Me.Panel15.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel15.Controls.Add(Me.Label12)
         Me.Panel15.Controls.Add(Me.ToolStrip4)
-        Me.Panel15.Location = New System.Drawing.Point(1284, 10)
+        Me.Panel15.Location = New System.Drawing.Point(5, 5)
         Me.Panel15.Name = "Panel15"
         Me.Panel15.Size = New System.Drawing.Size(568, 29)
         Me.Panel15.TabIndex = 86
@@ -2021,9 +2021,9 @@ Partial Class FrmCos01
         'GroupBox8
         '
         Me.GroupBox8.Controls.Add(Me.dgvEstructura)
-        Me.GroupBox8.Location = New System.Drawing.Point(1285, 63)
+        Me.GroupBox8.Location = New System.Drawing.Point(5, 36)
         Me.GroupBox8.Name = "GroupBox8"
-        Me.GroupBox8.Size = New System.Drawing.Size(569, 23)
+        Me.GroupBox8.Size = New System.Drawing.Size(569, 90)
         Me.GroupBox8.TabIndex = 87
         Me.GroupBox8.TabStop = False
         '
@@ -2053,14 +2053,14 @@ Partial Class FrmCos01
         DataGridViewCellStyle42.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle42.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvEstructura.DefaultCellStyle = DataGridViewCellStyle42
-        Me.dgvEstructura.Location = New System.Drawing.Point(112, 10)
+        Me.dgvEstructura.Location = New System.Drawing.Point(5, 15)
         Me.dgvEstructura.MultiSelect = False
         Me.dgvEstructura.Name = "dgvEstructura"
         Me.dgvEstructura.ReadOnly = True
         Me.dgvEstructura.RowHeadersVisible = False
         Me.dgvEstructura.RowHeadersWidth = 16
         Me.dgvEstructura.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.dgvEstructura.Size = New System.Drawing.Size(2687, 111)
+        Me.dgvEstructura.Size = New System.Drawing.Size(559, 70)
         Me.dgvEstructura.TabIndex = 7660
         '
         'DataGridViewTextBoxColumn67
@@ -2133,7 +2133,7 @@ Partial Class FrmCos01
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(791, 410)
+        Me.ClientSize = New System.Drawing.Size(870, 540)
         Me.Controls.Add(Me.pnlEstructura)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.TabCostos)

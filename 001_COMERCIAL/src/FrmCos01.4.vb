@@ -263,8 +263,8 @@ Partial Public Class FrmCos01
 
     End Function
     Private Sub txtCantidad_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCantidad.KeyPress
-        ' Restricts the quantity to whole numbers.
-        ICLSLlenaControl.numeros(e, txtCantidad, "entero", 2)
+        ' Restricts the quantity to numbers of up to 10 characters with 2 decimals.
+        ICLSLlenaControl.numeros(e, txtCantidad, 10, 2)
     End Sub
 
     Private Sub txtCantidad_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCantidad.LostFocus

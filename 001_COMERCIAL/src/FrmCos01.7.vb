@@ -20,7 +20,9 @@ Partial Public Class FrmCos01
             End If
         Next
 
-        cadenFinal = Mid(caden, 4, caden.Length - 3)
+        ' Without processes no key matches; otherwise the trailing " OR " goes.
+        If caden = "" Then Return "1=0"
+        cadenFinal = Mid(caden, 1, caden.Length - 4)
         Return cadenFinal
 
     End Function

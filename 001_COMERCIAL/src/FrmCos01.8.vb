@@ -144,7 +144,7 @@ Partial Public Class FrmCos01
                 If txtCodigoP.Text <> "" Then
                     Me.sFechaCorte = ""
                     ' If filling fails, the inputs are cleared and no totals are shown.
-                    If llenarGrids() = False Then
+                    If llenarGrids() <> 0 Then
                         txtCodigoP.Text = ""
                         txtNombreP.Text = ""
                         txtCantidad.Text = "0"
@@ -169,7 +169,7 @@ Partial Public Class FrmCos01
                         obtenProducto()
                         Me.sFechaCorte = CStr(dtpFechaCorte.Value)
                         sOrdProdG = CmbOrdPro.Text.Trim
-                        If llenarGrids() = False Then
+                        If llenarGrids() <> 0 Then
                             txtCodigoP.Text = ""
                             txtNombreP.Text = ""
                             txtCantidad.Text = "0"
@@ -217,7 +217,7 @@ Partial Public Class FrmCos01
 
                         ' An order whose grids fail is marked SinEpaque and skipped. Only orders
                         ' equal to MeCosto.Completo are exported.
-                        If llenarGrids() = False Then
+                        If llenarGrids() <> 0 Then
                             iCalcular = CByte(MeCosto.SinEpaque)
                         End If
                         If iCalcular = MeCosto.Completo Then

@@ -113,6 +113,7 @@ Partial Public Class FrmCos01
 
         FrmIng14.Gcodigo = txtCodigoP.Text
         Gcampo2 = txtNombreP.Text
+        GCampo3 = iIdMolde
         Gcampo1 = ICLSdevuelveDts.DevuelveValor("MAX(N_optimo)", "estruc_producto", "WHERE idprodu01=" & idProd & " AND padre='0'", "S").Trim
 
         FrmIng14.ShowDialog()

@@ -9,9 +9,9 @@ Imports System.Net.Http.Headers
 Partial Public Class ClsFuncionesTK
 
     ''' <summary>
-    ''' Builds the cost tables from the structure rows in dtEstruc joined to dtproduc. Rows with
-    ''' padre "0" and bMateriaP set become components, "1" raw materials and "2" packaging. Rows
-    ''' with padre "0" and no flag become processes in listaProc. The three output tables receive
+    ''' Builds the cost tables from the structure rows in dtEstruc (EstructuraProducto) joined to
+    ''' dtproduc. Rows with comp_mt 1, 2 or 4 (made in a mold) become components and their
+    ''' processes in listaProc, 3 or 5 raw materials and services, 6 packaging. The three output tables receive
     ''' their columns here, so each must arrive without them, since DataColumnCollection.Add throws
     ''' on a duplicate name. Returns 3 when every section is filled. Returns 0 when a cut-off check
     ''' stops it early, and the tables stay partly filled. All cells are strings from FormatNumber
@@ -49,8 +49,8 @@ Partial Public Class ClsFuncionesTK
 
         Dim fila = From estructura In dtEstruc
                    Join producto In dtproduc
-                       On estructura.Item("IDPRODU01") Equals producto.Item("CIDPRODU01")
-                   Where estructura.Item("padre") = "0" And estructura.Item("bMateriaP") = True
+                       On CInt(estructura.Item("IDPRODU01")) Equals CInt(producto.Item("CIDPRODU01"))
+                   Where Trim(estructura.Item("comp_mt")) = "1" Or Trim(estructura.Item("comp_mt")) = "2" Or Trim(estructura.Item("comp_mt")) = "4"
 
         Dim intNumReg As Integer = 0
 
@@ -165,8 +165,8 @@ Partial Public Class ClsFuncionesTK
 
         Dim fila2 = From estructura In dtEstruc
                     Join producto In dtproduc
-                        On estructura.Item("IDPRODU01") Equals producto.Item("CIDPRODU01")
-                    Where estructura.Item("padre") = "1" And estructura.Item("bMateriaP") = True
+                        On CInt(estructura.Item("IDPRODU01")) Equals CInt(producto.Item("CIDPRODU01"))
+                    Where Trim(estructura.Item("comp_mt")) = "3" Or Trim(estructura.Item("comp_mt")) = "5"
         intNumReg = 0
 
         For Each dtreg In fila2
@@ -304,7 +304,7 @@ Partial Public Class ClsFuncionesTK
                 If dtreg.estructura("unidad").ToString.Trim = "COM-1" Or dtreg.estructura("unidad").ToString.Trim = "PROD-1" Then
                     dtMatPrima.Rows(intNumReg).Item("CostoMC") = FormatNumber(dtreg.estructura.Item("cantidad"), ndecimal)
                     Dim valunit As Double
-                    If dtreg.estructura("grupoe").ToString.Trim = "PROD-1" Then
+                    If dtreg.estructura("unidad").ToString.Trim = "PROD-1" Then
                         ' The amount taken is the one with the highest idMonto for this extra-cost
                         ' code.
                         valunit = ICLSdevuelveDts.DevuelveValor("top 1 monto", "tblgextras CE inner join tblmonext ME on CE.idgtoext=ME.idgtoext", "CE.codgtoext='" & dtMatPrima.Rows(intNumReg).Item("codigMC").ToString.Replace("'", "''") & "' order by idMonto desc", "S").Trim()
@@ -341,8 +341,8 @@ Partial Public Class ClsFuncionesTK
 
         Dim fila3 = From estructura In dtEstruc
                     Join producto In dtproduc
-                        On estructura.Item("IDPRODU01") Equals producto.Item("CIDPRODU01")
-                    Where estructura.Item("padre") = "2" And estructura.Item("bMateriaP") = True
+                        On CInt(estructura.Item("IDPRODU01")) Equals CInt(producto.Item("CIDPRODU01"))
+                    Where Trim(estructura.Item("comp_mt")) = "6"
         intNumReg = 0
 
         For Each dtreg In fila3
@@ -424,7 +424,7 @@ Partial Public Class ClsFuncionesTK
         Next
 
         Dim dtlinqListProceso As EnumerableRowCollection(Of DataRow) = From filaProc In dtEstruc
-                                                                        Where filaProc.Item("padre") = "0" And filaProc.Item("bMateriaP") = False
+                                                                        Where Trim(filaProc.Item("comp_mt")) = "1" Or Trim(filaProc.Item("comp_mt")) = "2" Or Trim(filaProc.Item("comp_mt")) = "4"
         ' listaProc is rebuilt on every call, so processes from an earlier call do not carry over.
         listaProc.Clear()
         Dim fila_act As Integer = 0

@@ -263,6 +263,60 @@ Public Class CostosTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = @p0", 9740)
     End Sub
 
+    ' Estructura del producto 9744 (molde 9744, proceso P9744 con merma 5 %): materia prima 9745
+    ' (comp_mt 3, 0.5 por pieza, costo estándar 4) y empaque 9746 (comp_mt 6, 1 por pieza, 2).
+    Private Shared Sub SiembraEstructura()
+        BorraEstructura()
+        SiembraProducto(9744, "PT9744", "PRODUCTO COSTEADO")
+        SiembraProducto(9745, "MP9745", "RESINA 9745")
+        SiembraProducto(9746, "EM9746", "CAJA 9746")
+        Sql("UPDATE admProductos SET CCOSTOESTANDAR = 4 WHERE CIDPRODUCTO = 9745")
+        Sql("UPDATE admProductos SET CCOSTOESTANDAR = 2 WHERE CIDPRODUCTO = 9746")
+        Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('P9744', 'INYECCION 9744', 0.05)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, n_cav) VALUES (9744, 'M9744', 'MOLDE 9744', 2)")
+        Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq, nivel_maq, ciclo, p_hora) VALUES (9744, 9744, 'MAQ9744', 1, 30, 100)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) VALUES " &
+            "('0', 'E9744', 'PT9744', 9744, 9744, 'INYECCION', 1, 2, 1, '1', 1, 'P9744', 1, 10, 12, 0), " &
+            "('E9744', 'MP9745', 'MP9745', 9745, 0, 'RESINA', 0, 0, 3, '1', 0.5, 'P9744', 1, 0, 0, 0), " &
+            "('E9744', 'EM9746', 'EM9746', 9746, 0, 'CAJA', 0, 0, 6, '1', 1, 'P9744', 1, 0, 0, 0)")
+    End Sub
+
+    Private Shared Sub BorraEstructura()
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9744, 9745, 9746)")
+        Sql("DELETE FROM moldes_maquina WHERE cve_molde = 9744")
+        Sql("DELETE FROM moldes WHERE id_molde = 9744")
+        Sql("DELETE FROM procesos WHERE clave = 'P9744'")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9744, 9745, 9746)")
+    End Sub
+
+    ' Trabajo (Simulador): código tecleado, cantidad 100 por la tecla, Calcular: componentes,
+    ' materia prima y empaque salen de la estructura del producto.
+    <Fact>
+    Public Sub SimuladorCalculaLaEstructuraDelProducto()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
+            frm.Show()
+            frm.tsbNuevo.PerformClick()
+            frm.txtCodigoP.Text = "PT9744"
+            frm.txtCodigoP.Focus()
+            frm.txtCantidad.Focus()
+            For Each c As Char In "100"
+                Llama(frm, "txtCantidad_KeyPress", frm.txtCantidad, New KeyPressEventArgs(c))
+                frm.txtCantidad.AppendText(c)
+            Next
+            frm.TsbCalcular.PerformClick()
+            Assert.Equal("PT9744", frm.txtCodigoP.Text)
+            Assert.Equal("100", frm.txtCantidad.Text)
+            Assert.Equal("PT9744", frm.DgvComponentes.Rows(0).Cells(0).Value)
+            Assert.Equal("MP9745", frm.dgvMateriaPrima.Rows(0).Cells(0).Value)
+            Assert.Equal("EM9746", frm.dgvEmpaque.Rows(0).Cells(0).Value)
+        End Using
+        Assert.Empty(avisos)
+        BorraEstructura()
+    End Sub
+
     ' Folio 9740 de distribución: un servicio (9742) repartido a la orden OP9740 del producto 9740,
     ' cuya entrada (movimiento 9740, documento 9740) costó 1500 capturado.
     Private Shared Sub SiembraDistribucion(estadoContable As Integer)

@@ -115,7 +115,7 @@ Public Class FrmGen07
 
         txtPaterno.Text = dgvUsuarios.Item("Paterno", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
         txtMaterno.Text = dgvUsuarios.Item("Materno", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
-        txtNombre.Text = dgvUsuarios.Item("nombre", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
+        txtNombre.Text = dgvUsuarios.Item("Nombre", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
         txtClave.Text = dgvUsuarios.Item("cClave2", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
         txtCorreo.Text = dgvUsuarios.Item("correo", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
         txtSMTP.Text = dgvUsuarios.Item("SMTP", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
@@ -130,7 +130,7 @@ Public Class FrmGen07
         Dim idUser As String = dgvUsuarios.Item("ident", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim
 
 
-        acceso1 = dgvUsuarios.Item("Acceso", dgvUsuarios.CurrentRow.Index).Value
+        acceso1 = dgvUsuarios.Item("acceso", dgvUsuarios.CurrentRow.Index).Value
       If acceso1 = "True" Then
         acceso1 = ".T."
         chkDesac.Checked = True

@@ -130,6 +130,42 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' FrmGen07: un clic en el renglón del usuario llena sus datos; Guardar los cambia y Eliminar (Sí) lo borra.
+    <Fact>
+    Public Sub UsuarioDeFrmGen07SeEditaYSeElimina()
+        AbreEmpresaDemo()
+        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+        Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRE")
+        Sql("INSERT INTO tbl00001tk(paterno, materno, nombre, clave, acceso, seguridad, email) VALUES ('RUIZ', '', 'LUIS', @p0, 1, 1, 'l@x.mx')", "USRE")
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmGen07
+        Try
+            Llama(frm, "FrmUsuarios_Load", frm, EventArgs.Empty)
+            Dim grid = CType(Campo(frm, "dgvUsuarios"), DataGridView)
+            Dim renglon = Function() grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("cClave2").Value).Trim = "USRE").Cells(0)
+            grid.CurrentCell = renglon()
+            Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
+            Assert.Equal("LUIS", CType(Campo(frm, "txtNombre"), TextBox).Text)
+            Assert.True(CType(Campo(frm, "chkSSL"), CheckBox).Checked)
+            CType(Campo(frm, "txtMaterno"), TextBox).Text = "SOTO"
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Assert.Equal("SOTO", Sql("SELECT materno FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0).ToString.Trim)
+            grid.CurrentCell = renglon()
+            Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
+            Dim si = Comun.ContestaSi(avisos)
+            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+            si.Stop()
+            Assert.Equal(0, Sql("SELECT clave FROM tbl00001tk WHERE clave = @p0", "USRE").Rows.Count)
+            Assert.Equal({"¿Deseas eliminar el registro seleccionado?"}, avisos.ToArray())
+        Finally
+            t.Stop()
+            frm.Hide()
+            Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRE")
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        End Try
+    End Sub
+
     ' Accesos directos (MenuPrinovio: Modificar, pasar opciones, ▼, Guardar en tksmenu) y los botones
     ' tst1…tst8 de la ventana principal que ClsAEM arma con ellos.
     <Fact>

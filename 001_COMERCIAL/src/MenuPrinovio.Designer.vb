@@ -422,7 +422,7 @@ Partial Class MenuPrinovio
         Me.Panel3.Controls.Add(Me.pbelim)
         Me.Panel3.Controls.Add(Me.dgv_dispo)
         Me.Panel3.Controls.Add(Me.pbagr)
-        Me.Panel3.Location = New System.Drawing.Point(12, 0)
+        Me.Panel3.Location = New System.Drawing.Point(12, 25)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(1052, 415)
         Me.Panel3.TabIndex = 301

@@ -26,12 +26,10 @@ Partial Public Class FrmCos08
                 ' Exports the grid itself, so it must be filled before this call.
                 iResultadoExcel = clase.ExportarGridAExcel(dgvBitacora, "Bitácora de Prorrateo de gastos", "", "Fecha de impresión:    " & FormatDateTime(Now, DateFormat.GeneralDate), "")
 
-                ' 1 means success, 0 an export error, 2 no Excel installed; any other value shows
-                ' nothing.
-                If iResultadoExcel <> 1 Then
-                    If iResultadoExcel = 0 Then
+                If iResultadoExcel <> ClsAutomatizacionOffice.EXPORTO Then
+                    If iResultadoExcel = ClsAutomatizacionOffice.ERROREXPORTAR Then
                         MsgBox("Error al tratar de exportar a MS Excel")
-                    ElseIf iResultadoExcel = 2 Then
+                    ElseIf iResultadoExcel = ClsAutomatizacionOffice.NOHAYEXCEL Then
                         MsgBox("Esta computadora no tiene instalado MS Excel")
                     End If
                 End If

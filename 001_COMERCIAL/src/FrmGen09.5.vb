@@ -158,7 +158,7 @@ Partial Public Class FrmGen09
 
             ' This is preset to success, so when no export runs on the second tab the message
             ' below is cleared rather than shown as an error.
-            datExportados = Enumeraciones.OPC_BOOLEANO.VERDADERO
+            datExportados = ClsAutomatizacionOffice.EXPORTO
             If TabControl1.SelectedIndex = 0 Then
                 fichaDatos = Enumeraciones.AUX_REPORTES.PROGRAMACION_PRODUCCION
             Else
@@ -196,15 +196,15 @@ Partial Public Class FrmGen09
 
         End If
 
-        ' The exporter returns one of three codes: VERDADERO for done, FALSO for failure, and
-        ' PIVOTE when Excel is not installed.
+        ' The exporter returns one of three codes: EXPORTO for done, ERROREXPORTAR for failure, and
+        ' NOHAYEXCEL when Excel is not installed.
         Select Case CInt(datExportados)
 
-            Case Enumeraciones.OPC_BOOLEANO.VERDADERO
+            Case ClsAutomatizacionOffice.EXPORTO
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", Enumeraciones.CLASIFICACION_MSJ.NORMAL)
-            Case Enumeraciones.OPC_BOOLEANO.FALSO
+            Case ClsAutomatizacionOffice.ERROREXPORTAR
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Error al tratar de exportar a MS Excel", Enumeraciones.CLASIFICACION_MSJ.ERR)
-            Case Enumeraciones.OPC_BOOLEANO.PIVOTE
+            Case ClsAutomatizacionOffice.NOHAYEXCEL
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Esta computadora no tiene instalado MS Excel", Enumeraciones.CLASIFICACION_MSJ.WRN)
         End Select
 

@@ -182,12 +182,11 @@ Public Class FrmIng20
             Dim resultadoO As Short
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 2)
             ICLSLlenaControl.BloqueaControl(Me, True)
-            ' The export runs on the UI thread and blocks it until it returns. Only result codes 3
-            ' and 4 produce a message; any other code ends silently.
+            ' The export runs on the UI thread and blocks it until it returns.
             resultadoO = IClsAutomatizacionOffice.ExportarGridAExcel(dgvMolMaq, "Productos Con y Sin Estructura", "", "Fecha de impresión de Reporte:" & Chr(13) & Chr(10) & FormatDateTime(Now, DateFormat.GeneralDate), "")
-            If resultadoO = 3 Then
+            If resultadoO = ClsAutomatizacionOffice.ERROREXPORTAR Then
                 MessageBox.Show("La exportación se no pudo realizó")
-            ElseIf resultadoO = 4 Then
+            ElseIf resultadoO = ClsAutomatizacionOffice.NOHAYEXCEL Then
                 MessageBox.Show("La aplicación MS Excel no se encuentra instalada")
             End If
             ICLSLlenaControl.BloqueaControl(Me, False)

@@ -311,12 +311,10 @@ Partial Public Class FrmRpCos01
                 Dim Libro As New ClsAutomatizacionOffice
                 Dim Resp As Integer
                 Resp = Libro.ExportarGridAExcel(Me.dgvReporte, "Reporte " & Me.lblTitulo.Text & " -->" & costoProm, "", "Fecha de impresión:   " & FormatDateTime(Now, DateFormat.LongDate), "")
-                ' ExportarGridAExcel returns -1 on a general failure and -2 when Excel is not
-                ' installed. Other values produce no message.
                 Select Case Resp
-                    Case -1
+                    Case ClsAutomatizacionOffice.ERROREXPORTAR
                         MsgBox("Error al tratar de exportar a MS Excel")
-                    Case -2
+                    Case ClsAutomatizacionOffice.NOHAYEXCEL
                         MsgBox("Esta computadora no tiene instalado MS Excel")
                 End Select
             Else

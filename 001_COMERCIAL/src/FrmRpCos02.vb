@@ -254,12 +254,10 @@ Public Class FrmRpCos02
                 If dgv1.Rows.Count > 0 Then
                     Dim exportador As New ClsAutomatizacionOffice
                     Dim iRespuesta As Integer
-                    ' Return 0 means export failed and 2 means Excel is not installed; any other
-                    ' value shows no message.
                     iRespuesta = exportador.ExportarGridAExcel(dgv1, lblTitulo.Text, "", "Fecha de impresión:    " & FormatDateTime(Now, 2), "")
-                    If iRespuesta = 0 Then
+                    If iRespuesta = ClsAutomatizacionOffice.ERROREXPORTAR Then
                         MsgBox("Error al tratar de exportar a MS Excel", MsgBoxStyle.OkOnly)
-                    ElseIf iRespuesta = 2 Then
+                    ElseIf iRespuesta = ClsAutomatizacionOffice.NOHAYEXCEL Then
                         MsgBox("Esta computadora no tiene instalado MS Excel", MsgBoxStyle.Information)
                     End If
                 Else

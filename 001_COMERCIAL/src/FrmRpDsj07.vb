@@ -373,9 +373,9 @@ Public Class FrmRpDsj07
             ' Tabs spread the header text across separate spreadsheet cells.
             iTemp = ogdatin.ExportarGridAExcel(dgAdicional, "Reporte Eficiencias y Pago", "", "Fecha de impresión de Reporte:" & Chr(9) & FormatDateTime(Now(), DateFormat.GeneralDate), sRange & Chr(9) & Chr(9) & Chr(9) & Chr(9) & dtpFechaI.Value & Chr(9) & Chr(9) & Chr(9) & Chr(9) & dtpFechaF.Value)
 
-            If iTemp = -4159 Then
+            If iTemp = ClsAutomatizacionOffice.ERROREXPORTAR Then
                 MsgBox("Error al tratar de exportar a MS Excel")
-            ElseIf iTemp = -4126 Then
+            ElseIf iTemp = ClsAutomatizacionOffice.NOHAYEXCEL Then
                 MsgBox("Esta computadora no tiene instalado MS Excel")
             End If
 

@@ -510,17 +510,16 @@ Public Class FrmRpEst02
                 ' The date is always written as MM/dd/yyyy, whatever the machine's culture.
                 dgvReporte.Rows.Add(Tabla(x)(0), fechaPedido.ToString("MM/dd/yyyy"), Tabla(x)(3), Tabla(x)(4), Tabla(x)(5), Tabla(x)(6), estatus1, estatus2)
             Next
-            ' dgvReporte stays hidden and only feeds the export. A result of 2 means the export
-            ' failed and 3 that Excel is missing. Other results show no message.
+            ' dgvReporte stays hidden and only feeds the export.
             If dgvReporte.RowCount > 0 Then
                 Dim exportExcel As New ClsAutomatizacionOffice
                 Dim iSalida As Integer = exportExcel.ExportarGridAExcel(dgvReporte, "Reporte Estatus orden de producción", "", "Fecha de impresión:   " & FormatDateTime(Now, DateFormat.LongDate), "")
 
 
-                If iSalida = 2 Then
+                If iSalida = ClsAutomatizacionOffice.ERROREXPORTAR Then
                     MsgBox("Error al tratar de exportar a MS Excel", MsgBoxStyle.OkOnly)
                     Exit Sub
-                ElseIf iSalida = 3 Then
+                ElseIf iSalida = ClsAutomatizacionOffice.NOHAYEXCEL Then
                     MsgBox("Esta computadora no tiene instalado MS Excel", MsgBoxStyle.OkOnly)
                     Exit Sub
                 End If

@@ -714,9 +714,9 @@ Partial Public Class FrmRptIng22
 
                             resultado = ExcelObj.ExportarGridAExcel(dgvReporte, "Reporte Kárdex Global", "", "Fecha de impresión de Reporte:" + New String(" "c, 10) + FormatDateTime(Now, DateFormat.ShortDate), "")
 
-                            If resultado = 2 Then
+                            If resultado = ClsAutomatizacionOffice.ERROREXPORTAR Then
                                 MsgBox("Error al tratar de exportar a MS Excel", vbOKOnly)
-                            ElseIf resultado = 1 Then
+                            ElseIf resultado = ClsAutomatizacionOffice.NOHAYEXCEL Then
                                 MsgBox("Esta computadora no tiene instalado MS Excel", vbOKOnly)
                             End If
                         Else

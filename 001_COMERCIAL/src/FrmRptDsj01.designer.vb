@@ -115,9 +115,9 @@ Partial Class FrmRptDsj01
         Me.PnlRango.Controls.Add(Me.gb2)
         Me.PnlRango.Controls.Add(Me.gb1)
         Me.PnlRango.Controls.Add(Me.Panel13)
-        Me.PnlRango.Location = New System.Drawing.Point(282, 76)
+        Me.PnlRango.Location = New System.Drawing.Point(0, 0)
         Me.PnlRango.Name = "PnlRango"
-        Me.PnlRango.Size = New System.Drawing.Size(1100, 929)
+        Me.PnlRango.Size = New System.Drawing.Size(896, 500)
         Me.PnlRango.TabIndex = 23
         Me.PnlRango.Visible = False
         '
@@ -132,9 +132,9 @@ Partial Class FrmRptDsj01
         Me.grb00.Controls.Add(Me.txtCodConcep)
         Me.grb00.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.grb00.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.grb00.Location = New System.Drawing.Point(1752, 429)
+        Me.grb00.Location = New System.Drawing.Point(3, 48)
         Me.grb00.Name = "grb00"
-        Me.grb00.Size = New System.Drawing.Size(1296, 562)
+        Me.grb00.Size = New System.Drawing.Size(890, 60)
         Me.grb00.TabIndex = 62
         Me.grb00.TabStop = False
         Me.grb00.Text = "Conceptos"
@@ -162,9 +162,9 @@ Partial Class FrmRptDsj01
         Me.btnConcep.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnConcep.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnConcep.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnConcep.Location = New System.Drawing.Point(-1421, 31)
+        Me.btnConcep.Location = New System.Drawing.Point(220, 21)
         Me.btnConcep.Name = "btnConcep"
-        Me.btnConcep.Size = New System.Drawing.Size(121, 29)
+        Me.btnConcep.Size = New System.Drawing.Size(45, 27)
         Me.btnConcep.TabIndex = 36
         Me.btnConcep.Text = "F3"
         Me.btnConcep.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -173,9 +173,9 @@ Partial Class FrmRptDsj01
         'Panel12
         '
         Me.Panel12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel12.Location = New System.Drawing.Point(-1459, 30)
+        Me.Panel12.Location = New System.Drawing.Point(270, 21)
         Me.Panel12.Name = "Panel12"
-        Me.Panel12.Size = New System.Drawing.Size(1363, 30)
+        Me.Panel12.Size = New System.Drawing.Size(604, 27)
         Me.Panel12.TabIndex = 39
         '
         'txtDesConcep
@@ -184,17 +184,17 @@ Partial Class FrmRptDsj01
         Me.txtDesConcep.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtDesConcep.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtDesConcep.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDesConcep.Location = New System.Drawing.Point(-898, 32)
+        Me.txtDesConcep.Location = New System.Drawing.Point(272, 23)
         Me.txtDesConcep.Name = "txtDesConcep"
-        Me.txtDesConcep.Size = New System.Drawing.Size(1318, 23)
+        Me.txtDesConcep.Size = New System.Drawing.Size(600, 23)
         Me.txtDesConcep.TabIndex = 34
         '
         'Panel14
         '
         Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel14.Location = New System.Drawing.Point(-615, 31)
+        Me.Panel14.Location = New System.Drawing.Point(90, 21)
         Me.Panel14.Name = "Panel14"
-        Me.Panel14.Size = New System.Drawing.Size(500, 25)
+        Me.Panel14.Size = New System.Drawing.Size(124, 27)
         Me.Panel14.TabIndex = 24
         '
         'Label9
@@ -203,7 +203,7 @@ Partial Class FrmRptDsj01
         Me.Label9.BackColor = System.Drawing.Color.Transparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label9.Location = New System.Drawing.Point(-1453, 32)
+        Me.Label9.Location = New System.Drawing.Point(10, 27)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(55, 13)
         Me.Label9.TabIndex = 14
@@ -215,9 +215,9 @@ Partial Class FrmRptDsj01
         Me.txtCodConcep.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtCodConcep.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodConcep.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodConcep.Location = New System.Drawing.Point(-1358, 32)
+        Me.txtCodConcep.Location = New System.Drawing.Point(92, 23)
         Me.txtCodConcep.Name = "txtCodConcep"
-        Me.txtCodConcep.Size = New System.Drawing.Size(702, 23)
+        Me.txtCodConcep.Size = New System.Drawing.Size(120, 23)
         Me.txtCodConcep.TabIndex = 57
         '
         'pnlMsg
@@ -227,18 +227,18 @@ Partial Class FrmRptDsj01
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.PicMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(-655, 31)
+        Me.pnlMsg.Location = New System.Drawing.Point(3, 465)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(1517, 28)
+        Me.pnlMsg.Size = New System.Drawing.Size(890, 30)
         Me.pnlMsg.TabIndex = 40
         '
         'PicMsg
         '
         Me.PicMsg.BackColor = System.Drawing.Color.Transparent
         Me.PicMsg.Image = My.Resources.Resources.Info
-        Me.PicMsg.Location = New System.Drawing.Point(-669, 30)
+        Me.PicMsg.Location = New System.Drawing.Point(5, 3)
         Me.PicMsg.Name = "PicMsg"
-        Me.PicMsg.Size = New System.Drawing.Size(29, 29)
+        Me.PicMsg.Size = New System.Drawing.Size(24, 24)
         Me.PicMsg.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
         Me.PicMsg.TabIndex = 30
         Me.PicMsg.TabStop = False
@@ -249,9 +249,9 @@ Partial Class FrmRptDsj01
         Me.LblInfo.BackColor = System.Drawing.Color.Transparent
         Me.LblInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblInfo.ForeColor = System.Drawing.Color.Tomato
-        Me.LblInfo.Location = New System.Drawing.Point(-612, 36)
+        Me.LblInfo.Location = New System.Drawing.Point(35, 7)
         Me.LblInfo.Name = "LblInfo"
-        Me.LblInfo.Size = New System.Drawing.Size(1480, 17)
+        Me.LblInfo.Size = New System.Drawing.Size(840, 17)
         Me.LblInfo.TabIndex = 29
         Me.LblInfo.Text = "a"
         '
@@ -269,9 +269,9 @@ Partial Class FrmRptDsj01
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.Panel2)
-        Me.GroupBox1.Location = New System.Drawing.Point(-1459, 0)
+        Me.GroupBox1.Location = New System.Drawing.Point(453, 112)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(821, 383)
+        Me.GroupBox1.Size = New System.Drawing.Size(440, 120)
         Me.GroupBox1.TabIndex = 42
         Me.GroupBox1.TabStop = False
         '
@@ -295,9 +295,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnProcesoFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProcesoFin.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnProcesoFin.Location = New System.Drawing.Point(-691, 194)
+        Me.btnProcesoFin.Location = New System.Drawing.Point(385, 83)
         Me.btnProcesoFin.Name = "btnProcesoFin"
-        Me.btnProcesoFin.Size = New System.Drawing.Size(121, 27)
+        Me.btnProcesoFin.Size = New System.Drawing.Size(45, 27)
         Me.btnProcesoFin.TabIndex = 36
         Me.btnProcesoFin.Text = "F3"
         Me.btnProcesoFin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -307,9 +307,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnProcesoIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProcesoIni.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnProcesoIni.Location = New System.Drawing.Point(-761, 124)
+        Me.btnProcesoIni.Location = New System.Drawing.Point(385, 53)
         Me.btnProcesoIni.Name = "btnProcesoIni"
-        Me.btnProcesoIni.Size = New System.Drawing.Size(121, 26)
+        Me.btnProcesoIni.Size = New System.Drawing.Size(45, 27)
         Me.btnProcesoIni.TabIndex = 27
         Me.btnProcesoIni.Text = "F3"
         Me.btnProcesoIni.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -318,9 +318,9 @@ Partial Class FrmRptDsj01
         'Panel10
         '
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel10.Location = New System.Drawing.Point(-1193, 199)
+        Me.Panel10.Location = New System.Drawing.Point(110, 83)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.Size = New System.Drawing.Size(709, 28)
+        Me.Panel10.Size = New System.Drawing.Size(270, 27)
         Me.Panel10.TabIndex = 37
         '
         'txtProcesoFin
@@ -329,17 +329,17 @@ Partial Class FrmRptDsj01
         Me.txtProcesoFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtProcesoFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtProcesoFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtProcesoFin.Location = New System.Drawing.Point(-1412, 201)
+        Me.txtProcesoFin.Location = New System.Drawing.Point(112, 85)
         Me.txtProcesoFin.Name = "txtProcesoFin"
-        Me.txtProcesoFin.Size = New System.Drawing.Size(220, 23)
+        Me.txtProcesoFin.Size = New System.Drawing.Size(266, 23)
         Me.txtProcesoFin.TabIndex = 34
         '
         'Panel11
         '
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(-1453, 126)
+        Me.Panel11.Location = New System.Drawing.Point(110, 53)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(556, 29)
+        Me.Panel11.Size = New System.Drawing.Size(270, 27)
         Me.Panel11.TabIndex = 33
         '
         'txtProcesoIni
@@ -348,9 +348,9 @@ Partial Class FrmRptDsj01
         Me.txtProcesoIni.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtProcesoIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtProcesoIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtProcesoIni.Location = New System.Drawing.Point(-1412, 129)
+        Me.txtProcesoIni.Location = New System.Drawing.Point(112, 55)
         Me.txtProcesoIni.Name = "txtProcesoIni"
-        Me.txtProcesoIni.Size = New System.Drawing.Size(651, 23)
+        Me.txtProcesoIni.Size = New System.Drawing.Size(266, 23)
         Me.txtProcesoIni.TabIndex = 32
         '
         'Label4
@@ -359,7 +359,7 @@ Partial Class FrmRptDsj01
         Me.Label4.BackColor = System.Drawing.Color.Transparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label4.Location = New System.Drawing.Point(-1513, 203)
+        Me.Label4.Location = New System.Drawing.Point(112, 89)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(97, 13)
         Me.Label4.TabIndex = 6
@@ -371,7 +371,7 @@ Partial Class FrmRptDsj01
         Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label1.Location = New System.Drawing.Point(-1460, 171)
+        Me.Label1.Location = New System.Drawing.Point(10, 89)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(92, 13)
         Me.Label1.TabIndex = 0
@@ -383,7 +383,7 @@ Partial Class FrmRptDsj01
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label2.Location = New System.Drawing.Point(-1460, 132)
+        Me.Label2.Location = New System.Drawing.Point(10, 59)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(98, 13)
         Me.Label2.TabIndex = 1
@@ -396,9 +396,9 @@ Partial Class FrmRptDsj01
         Me.Panel2.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel2.Controls.Add(Me.chkProceso)
-        Me.Panel2.Location = New System.Drawing.Point(-1459, 31)
+        Me.Panel2.Location = New System.Drawing.Point(3, 18)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(816, 24)
+        Me.Panel2.Size = New System.Drawing.Size(434, 27)
         Me.Panel2.TabIndex = 39
         '
         'chkProceso
@@ -406,9 +406,9 @@ Partial Class FrmRptDsj01
         Me.chkProceso.BackColor = System.Drawing.Color.Transparent
         Me.chkProceso.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkProceso.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkProceso.Location = New System.Drawing.Point(-1205, -145)
+        Me.chkProceso.Location = New System.Drawing.Point(3, 1)
         Me.chkProceso.Name = "chkProceso"
-        Me.chkProceso.Size = New System.Drawing.Size(707, 24)
+        Me.chkProceso.Size = New System.Drawing.Size(300, 24)
         Me.chkProceso.TabIndex = 108
         Me.chkProceso.Text = "Rango por proceso"
         Me.chkProceso.UseVisualStyleBackColor = False
@@ -427,9 +427,9 @@ Partial Class FrmRptDsj01
         Me.gb3.Controls.Add(Me.Label5)
         Me.gb3.Controls.Add(Me.Label6)
         Me.gb3.Controls.Add(Me.Panel5)
-        Me.gb3.Location = New System.Drawing.Point(-1458, 431)
+        Me.gb3.Location = New System.Drawing.Point(3, 337)
         Me.gb3.Name = "gb3"
-        Me.gb3.Size = New System.Drawing.Size(1892, 354)
+        Me.gb3.Size = New System.Drawing.Size(440, 120)
         Me.gb3.TabIndex = 61
         Me.gb3.TabStop = False
         '
@@ -455,7 +455,7 @@ Partial Class FrmRptDsj01
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label3.Location = New System.Drawing.Point(-627, 145)
+        Me.Label3.Location = New System.Drawing.Point(10, 89)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(97, 13)
         Me.Label3.TabIndex = 7
@@ -465,9 +465,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnActividadFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnActividadFin.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnActividadFin.Location = New System.Drawing.Point(551, 568)
+        Me.btnActividadFin.Location = New System.Drawing.Point(385, 83)
         Me.btnActividadFin.Name = "btnActividadFin"
-        Me.btnActividadFin.Size = New System.Drawing.Size(121, 28)
+        Me.btnActividadFin.Size = New System.Drawing.Size(45, 27)
         Me.btnActividadFin.TabIndex = 83
         Me.btnActividadFin.Text = "F3"
         Me.btnActividadFin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -477,9 +477,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnActividadIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnActividadIni.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnActividadIni.Location = New System.Drawing.Point(-1421, 114)
+        Me.btnActividadIni.Location = New System.Drawing.Point(385, 53)
         Me.btnActividadIni.Name = "btnActividadIni"
-        Me.btnActividadIni.Size = New System.Drawing.Size(121, 29)
+        Me.btnActividadIni.Size = New System.Drawing.Size(45, 27)
         Me.btnActividadIni.TabIndex = 73
         Me.btnActividadIni.Text = "F3"
         Me.btnActividadIni.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -488,9 +488,9 @@ Partial Class FrmRptDsj01
         'Panel8
         '
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(-1704, 571)
+        Me.Panel8.Location = New System.Drawing.Point(110, 83)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(703, 31)
+        Me.Panel8.Size = New System.Drawing.Size(270, 27)
         Me.Panel8.TabIndex = 80
         '
         'txtActividadFin
@@ -499,17 +499,17 @@ Partial Class FrmRptDsj01
         Me.txtActividadFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtActividadFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtActividadFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtActividadFin.Location = New System.Drawing.Point(-1703, 574)
+        Me.txtActividadFin.Location = New System.Drawing.Point(112, 85)
         Me.txtActividadFin.Name = "txtActividadFin"
-        Me.txtActividadFin.Size = New System.Drawing.Size(818, 23)
+        Me.txtActividadFin.Size = New System.Drawing.Size(266, 23)
         Me.txtActividadFin.TabIndex = 76
         '
         'Panel9
         '
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel9.Location = New System.Drawing.Point(-1425, 117)
+        Me.Panel9.Location = New System.Drawing.Point(110, 53)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(1323, 31)
+        Me.Panel9.Size = New System.Drawing.Size(270, 27)
         Me.Panel9.TabIndex = 84
         '
         'txtActividadIni
@@ -518,9 +518,9 @@ Partial Class FrmRptDsj01
         Me.txtActividadIni.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtActividadIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtActividadIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtActividadIni.Location = New System.Drawing.Point(-1418, 120)
+        Me.txtActividadIni.Location = New System.Drawing.Point(112, 55)
         Me.txtActividadIni.Name = "txtActividadIni"
-        Me.txtActividadIni.Size = New System.Drawing.Size(1294, 23)
+        Me.txtActividadIni.Size = New System.Drawing.Size(266, 23)
         Me.txtActividadIni.TabIndex = 74
         '
         'Label5
@@ -529,7 +529,7 @@ Partial Class FrmRptDsj01
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label5.Location = New System.Drawing.Point(-1702, 577)
+        Me.Label5.Location = New System.Drawing.Point(112, 89)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(97, 13)
         Me.Label5.TabIndex = 11
@@ -541,7 +541,7 @@ Partial Class FrmRptDsj01
         Me.Label6.BackColor = System.Drawing.Color.Transparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label6.Location = New System.Drawing.Point(-1431, 121)
+        Me.Label6.Location = New System.Drawing.Point(10, 59)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(103, 13)
         Me.Label6.TabIndex = 10
@@ -554,9 +554,9 @@ Partial Class FrmRptDsj01
         Me.Panel5.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel5.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel5.Controls.Add(Me.chkActividad)
-        Me.Panel5.Location = New System.Drawing.Point(-1431, 31)
+        Me.Panel5.Location = New System.Drawing.Point(3, 18)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(1328, 25)
+        Me.Panel5.Size = New System.Drawing.Size(434, 27)
         Me.Panel5.TabIndex = 10
         '
         'chkActividad
@@ -564,9 +564,9 @@ Partial Class FrmRptDsj01
         Me.chkActividad.BackColor = System.Drawing.Color.Transparent
         Me.chkActividad.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkActividad.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkActividad.Location = New System.Drawing.Point(-465, -114)
+        Me.chkActividad.Location = New System.Drawing.Point(3, 1)
         Me.chkActividad.Name = "chkActividad"
-        Me.chkActividad.Size = New System.Drawing.Size(1325, 25)
+        Me.chkActividad.Size = New System.Drawing.Size(300, 24)
         Me.chkActividad.TabIndex = 86
         Me.chkActividad.Text = "Rango por actividad"
         Me.chkActividad.UseVisualStyleBackColor = False
@@ -584,9 +584,9 @@ Partial Class FrmRptDsj01
         Me.gb2.Controls.Add(Me.Label19)
         Me.gb2.Controls.Add(Me.Label13)
         Me.gb2.Controls.Add(Me.Panel4)
-        Me.gb2.Location = New System.Drawing.Point(-1421, 385)
+        Me.gb2.Location = New System.Drawing.Point(3, 212)
         Me.gb2.Name = "gb2"
-        Me.gb2.Size = New System.Drawing.Size(2056, 350)
+        Me.gb2.Size = New System.Drawing.Size(440, 120)
         Me.gb2.TabIndex = 60
         Me.gb2.TabStop = False
         '
@@ -610,9 +610,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnOperarioFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnOperarioFin.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnOperarioFin.Location = New System.Drawing.Point(-547, 172)
+        Me.btnOperarioFin.Location = New System.Drawing.Point(385, 83)
         Me.btnOperarioFin.Name = "btnOperarioFin"
-        Me.btnOperarioFin.Size = New System.Drawing.Size(120, 25)
+        Me.btnOperarioFin.Size = New System.Drawing.Size(45, 27)
         Me.btnOperarioFin.TabIndex = 83
         Me.btnOperarioFin.Text = "F3"
         Me.btnOperarioFin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -622,9 +622,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnOperarioIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnOperarioIni.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnOperarioIni.Location = New System.Drawing.Point(-572, 78)
+        Me.btnOperarioIni.Location = New System.Drawing.Point(385, 53)
         Me.btnOperarioIni.Name = "btnOperarioIni"
-        Me.btnOperarioIni.Size = New System.Drawing.Size(120, 30)
+        Me.btnOperarioIni.Size = New System.Drawing.Size(45, 27)
         Me.btnOperarioIni.TabIndex = 77
         Me.btnOperarioIni.Text = "F3"
         Me.btnOperarioIni.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -633,9 +633,9 @@ Partial Class FrmRptDsj01
         'Panel7
         '
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(-1721, 176)
+        Me.Panel7.Location = New System.Drawing.Point(110, 83)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(1175, 27)
+        Me.Panel7.Size = New System.Drawing.Size(270, 27)
         Me.Panel7.TabIndex = 86
         '
         'txtOperarioFin
@@ -644,17 +644,17 @@ Partial Class FrmRptDsj01
         Me.txtOperarioFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtOperarioFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtOperarioFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtOperarioFin.Location = New System.Drawing.Point(-1720, 179)
+        Me.txtOperarioFin.Location = New System.Drawing.Point(112, 85)
         Me.txtOperarioFin.Name = "txtOperarioFin"
-        Me.txtOperarioFin.Size = New System.Drawing.Size(1173, 23)
+        Me.txtOperarioFin.Size = New System.Drawing.Size(266, 23)
         Me.txtOperarioFin.TabIndex = 88
         '
         'Panel6
         '
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(-1459, 81)
+        Me.Panel6.Location = New System.Drawing.Point(110, 53)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(887, 24)
+        Me.Panel6.Size = New System.Drawing.Size(270, 27)
         Me.Panel6.TabIndex = 79
         '
         'txtOperarioIni
@@ -663,9 +663,9 @@ Partial Class FrmRptDsj01
         Me.txtOperarioIni.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtOperarioIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtOperarioIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtOperarioIni.Location = New System.Drawing.Point(-1452, 84)
+        Me.txtOperarioIni.Location = New System.Drawing.Point(112, 55)
         Me.txtOperarioIni.Name = "txtOperarioIni"
-        Me.txtOperarioIni.Size = New System.Drawing.Size(884, 23)
+        Me.txtOperarioIni.Size = New System.Drawing.Size(266, 23)
         Me.txtOperarioIni.TabIndex = 78
         '
         'Label19
@@ -674,7 +674,7 @@ Partial Class FrmRptDsj01
         Me.Label19.BackColor = System.Drawing.Color.Transparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label19.Location = New System.Drawing.Point(-1721, 180)
+        Me.Label19.Location = New System.Drawing.Point(10, 89)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(78, 13)
         Me.Label19.TabIndex = 3
@@ -686,7 +686,7 @@ Partial Class FrmRptDsj01
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label13.Location = New System.Drawing.Point(-1456, 89)
+        Me.Label13.Location = New System.Drawing.Point(10, 59)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(88, 13)
         Me.Label13.TabIndex = 4
@@ -699,9 +699,9 @@ Partial Class FrmRptDsj01
         Me.Panel4.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel4.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel4.Controls.Add(Me.chkOperario)
-        Me.Panel4.Location = New System.Drawing.Point(-1454, 31)
+        Me.Panel4.Location = New System.Drawing.Point(3, 18)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(1980, 27)
+        Me.Panel4.Size = New System.Drawing.Size(434, 27)
         Me.Panel4.TabIndex = 3
         '
         'chkOperario
@@ -709,9 +709,9 @@ Partial Class FrmRptDsj01
         Me.chkOperario.BackColor = System.Drawing.Color.Transparent
         Me.chkOperario.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkOperario.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkOperario.Location = New System.Drawing.Point(-1419, -115)
+        Me.chkOperario.Location = New System.Drawing.Point(3, 1)
         Me.chkOperario.Name = "chkOperario"
-        Me.chkOperario.Size = New System.Drawing.Size(1983, 27)
+        Me.chkOperario.Size = New System.Drawing.Size(300, 24)
         Me.chkOperario.TabIndex = 87
         Me.chkOperario.Text = "Rango por operario"
         Me.chkOperario.UseVisualStyleBackColor = False
@@ -723,9 +723,9 @@ Partial Class FrmRptDsj01
         Me.gb1.Controls.Add(Me.dtpFechaFin)
         Me.gb1.Controls.Add(Me.dtpFechaIni)
         Me.gb1.Controls.Add(Me.Panel3)
-        Me.gb1.Location = New System.Drawing.Point(-1421, 735)
+        Me.gb1.Location = New System.Drawing.Point(3, 112)
         Me.gb1.Name = "gb1"
-        Me.gb1.Size = New System.Drawing.Size(1781, 276)
+        Me.gb1.Size = New System.Drawing.Size(440, 95)
         Me.gb1.TabIndex = 45
         Me.gb1.TabStop = False
         '
@@ -735,7 +735,7 @@ Partial Class FrmRptDsj01
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(-815, 52)
+        Me.Label21.Location = New System.Drawing.Point(230, 58)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(67, 13)
         Me.Label21.TabIndex = 2
@@ -747,7 +747,7 @@ Partial Class FrmRptDsj01
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(-1454, 48)
+        Me.Label20.Location = New System.Drawing.Point(10, 58)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(73, 13)
         Me.Label20.TabIndex = 1
@@ -756,17 +756,17 @@ Partial Class FrmRptDsj01
         'dtpFechaFin
         '
         Me.dtpFechaFin.Format = System.Windows.Forms.DateTimePickerFormat.[Long]
-        Me.dtpFechaFin.Location = New System.Drawing.Point(-794, 50)
+        Me.dtpFechaFin.Location = New System.Drawing.Point(310, 54)
         Me.dtpFechaFin.Name = "dtpFechaFin"
-        Me.dtpFechaFin.Size = New System.Drawing.Size(325, 23)
+        Me.dtpFechaFin.Size = New System.Drawing.Size(120, 23)
         Me.dtpFechaFin.TabIndex = 37
         '
         'dtpFechaIni
         '
         Me.dtpFechaIni.Format = System.Windows.Forms.DateTimePickerFormat.[Long]
-        Me.dtpFechaIni.Location = New System.Drawing.Point(-1440, 47)
+        Me.dtpFechaIni.Location = New System.Drawing.Point(100, 54)
         Me.dtpFechaIni.Name = "dtpFechaIni"
-        Me.dtpFechaIni.Size = New System.Drawing.Size(307, 23)
+        Me.dtpFechaIni.Size = New System.Drawing.Size(120, 23)
         Me.dtpFechaIni.TabIndex = 36
         '
         'Panel3
@@ -776,9 +776,9 @@ Partial Class FrmRptDsj01
         Me.Panel3.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel3.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel3.Controls.Add(Me.chkFecha)
-        Me.Panel3.Location = New System.Drawing.Point(-1421, 31)
+        Me.Panel3.Location = New System.Drawing.Point(3, 18)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(1783, 25)
+        Me.Panel3.Size = New System.Drawing.Size(434, 27)
         Me.Panel3.TabIndex = 63
         '
         'chkFecha
@@ -786,9 +786,9 @@ Partial Class FrmRptDsj01
         Me.chkFecha.BackColor = System.Drawing.Color.Transparent
         Me.chkFecha.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkFecha.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkFecha.Location = New System.Drawing.Point(-465, -88)
+        Me.chkFecha.Location = New System.Drawing.Point(3, 1)
         Me.chkFecha.Name = "chkFecha"
-        Me.chkFecha.Size = New System.Drawing.Size(1783, 25)
+        Me.chkFecha.Size = New System.Drawing.Size(300, 24)
         Me.chkFecha.TabIndex = 107
         Me.chkFecha.Text = "Rango por fecha"
         Me.chkFecha.UseVisualStyleBackColor = False
@@ -800,9 +800,9 @@ Partial Class FrmRptDsj01
         Me.Panel13.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel13.Controls.Add(Me.lblTitulo)
         Me.Panel13.Controls.Add(Me.ToolStrip6)
-        Me.Panel13.Location = New System.Drawing.Point(-1421, 0)
+        Me.Panel13.Location = New System.Drawing.Point(0, 0)
         Me.Panel13.Name = "Panel13"
-        Me.Panel13.Size = New System.Drawing.Size(1211, 382)
+        Me.Panel13.Size = New System.Drawing.Size(896, 45)
         Me.Panel13.TabIndex = 0
         '
         'lblTitulo
@@ -810,9 +810,9 @@ Partial Class FrmRptDsj01
         Me.lblTitulo.BackColor = System.Drawing.Color.Transparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.lblTitulo.Location = New System.Drawing.Point(-1598, 805)
+        Me.lblTitulo.Location = New System.Drawing.Point(320, 8)
         Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(892, 28)
+        Me.lblTitulo.Size = New System.Drawing.Size(400, 28)
         Me.lblTitulo.TabIndex = 62
         Me.lblTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -824,7 +824,7 @@ Partial Class FrmRptDsj01
         Me.ToolStrip6.Location = New System.Drawing.Point(1, 1)
         Me.ToolStrip6.Name = "ToolStrip6"
         Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
-        Me.ToolStrip6.Size = New System.Drawing.Size(1206, 40)
+        Me.ToolStrip6.Size = New System.Drawing.Size(300, 25)
         Me.ToolStrip6.TabIndex = 0
         Me.ToolStrip6.Text = "ToolStrip6"
         '
@@ -869,9 +869,9 @@ Partial Class FrmRptDsj01
         Me.gb0.Controls.Add(Me.Label10)
         Me.gb0.Controls.Add(Me.Label11)
         Me.gb0.Controls.Add(Me.Panel17)
-        Me.gb0.Location = New System.Drawing.Point(-1419, 65)
+        Me.gb0.Location = New System.Drawing.Point(453, 237)
         Me.gb0.Name = "gb0"
-        Me.gb0.Size = New System.Drawing.Size(778, 277)
+        Me.gb0.Size = New System.Drawing.Size(440, 120)
         Me.gb0.TabIndex = 57
         Me.gb0.TabStop = False
         '
@@ -895,9 +895,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnFolioFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnFolioFin.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnFolioFin.Location = New System.Drawing.Point(-1369, 126)
+        Me.btnFolioFin.Location = New System.Drawing.Point(385, 83)
         Me.btnFolioFin.Name = "btnFolioFin"
-        Me.btnFolioFin.Size = New System.Drawing.Size(101, 25)
+        Me.btnFolioFin.Size = New System.Drawing.Size(45, 27)
         Me.btnFolioFin.TabIndex = 65
         Me.btnFolioFin.Text = "F3"
         Me.btnFolioFin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -907,9 +907,9 @@ Partial Class FrmRptDsj01
         '
         Me.btnFolioIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnFolioIni.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnFolioIni.Location = New System.Drawing.Point(-1406, 35)
+        Me.btnFolioIni.Location = New System.Drawing.Point(385, 53)
         Me.btnFolioIni.Name = "btnFolioIni"
-        Me.btnFolioIni.Size = New System.Drawing.Size(121, 27)
+        Me.btnFolioIni.Size = New System.Drawing.Size(45, 27)
         Me.btnFolioIni.TabIndex = 54
         Me.btnFolioIni.Text = "F3"
         Me.btnFolioIni.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -918,9 +918,9 @@ Partial Class FrmRptDsj01
         'Panel15
         '
         Me.Panel15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel15.Location = New System.Drawing.Point(-1403, 123)
+        Me.Panel15.Location = New System.Drawing.Point(110, 83)
         Me.Panel15.Name = "Panel15"
-        Me.Panel15.Size = New System.Drawing.Size(709, 28)
+        Me.Panel15.Size = New System.Drawing.Size(270, 27)
         Me.Panel15.TabIndex = 64
         '
         'txtFolioFin
@@ -929,17 +929,17 @@ Partial Class FrmRptDsj01
         Me.txtFolioFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtFolioFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtFolioFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtFolioFin.Location = New System.Drawing.Point(-1402, 126)
+        Me.txtFolioFin.Location = New System.Drawing.Point(112, 85)
         Me.txtFolioFin.Name = "txtFolioFin"
-        Me.txtFolioFin.Size = New System.Drawing.Size(331, 23)
+        Me.txtFolioFin.Size = New System.Drawing.Size(266, 23)
         Me.txtFolioFin.TabIndex = 66
         '
         'Panel16
         '
         Me.Panel16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel16.Location = New System.Drawing.Point(-1398, 37)
+        Me.Panel16.Location = New System.Drawing.Point(110, 53)
         Me.Panel16.Name = "Panel16"
-        Me.Panel16.Size = New System.Drawing.Size(763, 25)
+        Me.Panel16.Size = New System.Drawing.Size(270, 27)
         Me.Panel16.TabIndex = 88
         '
         'txtFolioIni
@@ -948,9 +948,9 @@ Partial Class FrmRptDsj01
         Me.txtFolioIni.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtFolioIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtFolioIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtFolioIni.Location = New System.Drawing.Point(-1395, 40)
+        Me.txtFolioIni.Location = New System.Drawing.Point(112, 55)
         Me.txtFolioIni.Name = "txtFolioIni"
-        Me.txtFolioIni.Size = New System.Drawing.Size(758, 23)
+        Me.txtFolioIni.Size = New System.Drawing.Size(266, 23)
         Me.txtFolioIni.TabIndex = 55
         '
         'Label10
@@ -959,7 +959,7 @@ Partial Class FrmRptDsj01
         Me.Label10.BackColor = System.Drawing.Color.Transparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label10.Location = New System.Drawing.Point(-1457, 127)
+        Me.Label10.Location = New System.Drawing.Point(10, 89)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(59, 13)
         Me.Label10.TabIndex = 40
@@ -971,7 +971,7 @@ Partial Class FrmRptDsj01
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label11.Location = New System.Drawing.Point(-1452, 44)
+        Me.Label11.Location = New System.Drawing.Point(10, 59)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(55, 13)
         Me.Label11.TabIndex = 38
@@ -984,9 +984,9 @@ Partial Class FrmRptDsj01
         Me.Panel17.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel17.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel17.Controls.Add(Me.chkOP)
-        Me.Panel17.Location = New System.Drawing.Point(-1403, 32)
+        Me.Panel17.Location = New System.Drawing.Point(3, 18)
         Me.Panel17.Name = "Panel17"
-        Me.Panel17.Size = New System.Drawing.Size(763, 34)
+        Me.Panel17.Size = New System.Drawing.Size(434, 27)
         Me.Panel17.TabIndex = 39
         '
         'chkOP
@@ -994,9 +994,9 @@ Partial Class FrmRptDsj01
         Me.chkOP.BackColor = System.Drawing.Color.Transparent
         Me.chkOP.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkOP.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkOP.Location = New System.Drawing.Point(-1459, -20)
+        Me.chkOP.Location = New System.Drawing.Point(3, 1)
         Me.chkOP.Name = "chkOP"
-        Me.chkOP.Size = New System.Drawing.Size(761, 31)
+        Me.chkOP.Size = New System.Drawing.Size(300, 24)
         Me.chkOP.TabIndex = 93
         Me.chkOP.Text = "Rango por folio OP"
         Me.chkOP.UseVisualStyleBackColor = False
@@ -1005,7 +1005,7 @@ Partial Class FrmRptDsj01
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1833, 1076)
+        Me.ClientSize = New System.Drawing.Size(896, 500)
         Me.Controls.Add(Me.PnlRango)
         Me.Name = "FrmRptDsj01"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

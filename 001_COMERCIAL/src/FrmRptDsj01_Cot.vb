@@ -22,7 +22,7 @@ Partial Public Class FrmRptDsj01
             Call iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "")
 
             '-INICIO DE REQUERIMIENTO 054-
-            PnlRango.Visible = False
+            PnlRango.Visible = True
             '-FIN DE REQUERIMIENTO 054-
             Me.dtpFechaFin.MinDate = Me.dtpFechaIni.Value
 

@@ -156,9 +156,9 @@ Partial Class FrmRptIng22
         Me.PnlRango.Controls.Add(Me.gb2)
         Me.PnlRango.Controls.Add(Me.gb1)
         Me.PnlRango.Controls.Add(Me.Panel13)
-        Me.PnlRango.Location = New System.Drawing.Point(185, 1)
+        Me.PnlRango.Location = New System.Drawing.Point(0, 0)
         Me.PnlRango.Name = "PnlRango"
-        Me.PnlRango.Size = New System.Drawing.Size(0, 0)
+        Me.PnlRango.Size = New System.Drawing.Size(885, 481)
         Me.PnlRango.TabIndex = 9
         Me.PnlRango.Visible = False
         'gb5
@@ -174,9 +174,9 @@ Partial Class FrmRptIng22
         Me.gb5.Controls.Add(Me.Label12)
         Me.gb5.Controls.Add(Me.Label14)
         Me.gb5.Controls.Add(Me.Panel18)
-        Me.gb5.Location = New System.Drawing.Point(66, 756)
+        Me.gb5.Location = New System.Drawing.Point(3, 284)
         Me.gb5.Name = "gb5"
-        Me.gb5.Size = New System.Drawing.Size(116, 72)
+        Me.gb5.Size = New System.Drawing.Size(435, 88)
         Me.gb5.TabIndex = 50
         Me.gb5.TabStop = False
         'txtMPFinId
@@ -194,7 +194,7 @@ Partial Class FrmRptIng22
         'btnMPFin
         Me.btnMPFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnMPFin.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnMPFin.Location = New System.Drawing.Point(76, 41)
+        Me.btnMPFin.Location = New System.Drawing.Point(388, 55)
         Me.btnMPFin.Name = "btnMPFin"
         Me.btnMPFin.Size = New System.Drawing.Size(34, 22)
         Me.btnMPFin.TabIndex = 8
@@ -204,7 +204,7 @@ Partial Class FrmRptIng22
         'btnMPIni
         Me.btnMPIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnMPIni.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnMPIni.Location = New System.Drawing.Point(76, 18)
+        Me.btnMPIni.Location = New System.Drawing.Point(388, 27)
         Me.btnMPIni.Name = "btnMPIni"
         Me.btnMPIni.Size = New System.Drawing.Size(34, 22)
         Me.btnMPIni.TabIndex = 6
@@ -213,40 +213,40 @@ Partial Class FrmRptIng22
         Me.btnMPIni.UseVisualStyleBackColor = True
         'Panel16
         Me.Panel16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel16.Location = New System.Drawing.Point(256, 311)
+        Me.Panel16.Location = New System.Drawing.Point(100, 56)
         Me.Panel16.Name = "Panel16"
-        Me.Panel16.Size = New System.Drawing.Size(200, 68)
+        Me.Panel16.Size = New System.Drawing.Size(283, 21)
         Me.Panel16.TabIndex = 34
         'txtMPFin
         Me.txtMPFin.BackColor = System.Drawing.SystemColors.Control
         Me.txtMPFin.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtMPFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtMPFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtMPFin.Location = New System.Drawing.Point(211, 139)
+        Me.txtMPFin.Location = New System.Drawing.Point(102, 59)
         Me.txtMPFin.Name = "txtMPFin"
-        Me.txtMPFin.Size = New System.Drawing.Size(360, 19)
+        Me.txtMPFin.Size = New System.Drawing.Size(278, 13)
         Me.txtMPFin.TabIndex = 30
         'Panel17
         Me.Panel17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel17.Location = New System.Drawing.Point(212, 71)
+        Me.Panel17.Location = New System.Drawing.Point(100, 28)
         Me.Panel17.Name = "Panel17"
-        Me.Panel17.Size = New System.Drawing.Size(480, 1)
+        Me.Panel17.Size = New System.Drawing.Size(283, 21)
         Me.Panel17.TabIndex = 28
         'txtMPIni
         Me.txtMPIni.BackColor = System.Drawing.SystemColors.Control
         Me.txtMPIni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtMPIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Lower
         Me.txtMPIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtMPIni.Location = New System.Drawing.Point(211, 95)
+        Me.txtMPIni.Location = New System.Drawing.Point(102, 31)
         Me.txtMPIni.Name = "txtMPIni"
-        Me.txtMPIni.Size = New System.Drawing.Size(480, 19)
+        Me.txtMPIni.Size = New System.Drawing.Size(278, 13)
         Me.txtMPIni.TabIndex = 26
         'Label11
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label11.Location = New System.Drawing.Point(212, 277)
+        Me.Label11.Location = New System.Drawing.Point(102, 59)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(68, 13)
         Me.Label11.TabIndex = 11
@@ -256,7 +256,7 @@ Partial Class FrmRptIng22
         Me.Label12.BackColor = System.Drawing.Color.Transparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label12.Location = New System.Drawing.Point(212, 121)
+        Me.Label12.Location = New System.Drawing.Point(8, 60)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(66, 13)
         Me.Label12.TabIndex = 13
@@ -266,7 +266,7 @@ Partial Class FrmRptIng22
         Me.Label14.BackColor = System.Drawing.Color.Transparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label14.Location = New System.Drawing.Point(212, 47)
+        Me.Label14.Location = New System.Drawing.Point(8, 32)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(69, 13)
         Me.Label14.TabIndex = 14
@@ -277,17 +277,17 @@ Partial Class FrmRptIng22
         Me.Panel18.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel18.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel18.Controls.Add(Me.chkMP)
-        Me.Panel18.Location = New System.Drawing.Point(677, 0)
+        Me.Panel18.Location = New System.Drawing.Point(1, 0)
         Me.Panel18.Name = "Panel18"
-        Me.Panel18.Size = New System.Drawing.Size(279, 18)
+        Me.Panel18.Size = New System.Drawing.Size(433, 20)
         Me.Panel18.TabIndex = 1
         'chkMP
         Me.chkMP.BackColor = System.Drawing.Color.Transparent
         Me.chkMP.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkMP.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkMP.Location = New System.Drawing.Point(2, 1)
+        Me.chkMP.Location = New System.Drawing.Point(3, 1)
         Me.chkMP.Name = "chkMP"
-        Me.chkMP.Size = New System.Drawing.Size(276, 16)
+        Me.chkMP.Size = New System.Drawing.Size(300, 18)
         Me.chkMP.TabIndex = 12
         Me.chkMP.Text = "Rango por materia prima"
         Me.chkMP.UseVisualStyleBackColor = False
@@ -303,9 +303,9 @@ Partial Class FrmRptIng22
         Me.gb0.Controls.Add(Me.Label7)
         Me.gb0.Controls.Add(Me.Label8)
         Me.gb0.Controls.Add(Me.Panel15)
-        Me.gb0.Location = New System.Drawing.Point(66, 226)
+        Me.gb0.Location = New System.Drawing.Point(3, 60)
         Me.gb0.Name = "gb0"
-        Me.gb0.Size = New System.Drawing.Size(195, 44)
+        Me.gb0.Size = New System.Drawing.Size(435, 88)
         Me.gb0.TabIndex = 20
         Me.gb0.TabStop = False
         'txtFolioFinId
@@ -323,7 +323,7 @@ Partial Class FrmRptIng22
         'btnFolioFin
         Me.btnFolioFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnFolioFin.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnFolioFin.Location = New System.Drawing.Point(70, 0)
+        Me.btnFolioFin.Location = New System.Drawing.Point(388, 55)
         Me.btnFolioFin.Name = "btnFolioFin"
         Me.btnFolioFin.Size = New System.Drawing.Size(34, 22)
         Me.btnFolioFin.TabIndex = 16
@@ -333,7 +333,7 @@ Partial Class FrmRptIng22
         'btnFolioIni
         Me.btnFolioIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnFolioIni.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnFolioIni.Location = New System.Drawing.Point(63, 24)
+        Me.btnFolioIni.Location = New System.Drawing.Point(388, 27)
         Me.btnFolioIni.Name = "btnFolioIni"
         Me.btnFolioIni.Size = New System.Drawing.Size(34, 22)
         Me.btnFolioIni.TabIndex = 15
@@ -342,40 +342,40 @@ Partial Class FrmRptIng22
         Me.btnFolioIni.UseVisualStyleBackColor = True
         'Panel1
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(52, -89)
+        Me.Panel1.Location = New System.Drawing.Point(100, 56)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(200, 18)
+        Me.Panel1.Size = New System.Drawing.Size(283, 21)
         Me.Panel1.TabIndex = 13
         'txtFolioFin
         Me.txtFolioFin.BackColor = System.Drawing.SystemColors.Control
         Me.txtFolioFin.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtFolioFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtFolioFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtFolioFin.Location = New System.Drawing.Point(204, -99)
+        Me.txtFolioFin.Location = New System.Drawing.Point(102, 59)
         Me.txtFolioFin.Name = "txtFolioFin"
-        Me.txtFolioFin.Size = New System.Drawing.Size(360, 19)
+        Me.txtFolioFin.Size = New System.Drawing.Size(278, 13)
         Me.txtFolioFin.TabIndex = 11
         'Panel14
         Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel14.Location = New System.Drawing.Point(205, -47)
+        Me.Panel14.Location = New System.Drawing.Point(100, 28)
         Me.Panel14.Name = "Panel14"
-        Me.Panel14.Size = New System.Drawing.Size(360, 19)
+        Me.Panel14.Size = New System.Drawing.Size(283, 21)
         Me.Panel14.TabIndex = 29
         'txtFolioIni
         Me.txtFolioIni.BackColor = System.Drawing.SystemColors.Control
         Me.txtFolioIni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtFolioIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtFolioIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtFolioIni.Location = New System.Drawing.Point(213, 47)
+        Me.txtFolioIni.Location = New System.Drawing.Point(102, 31)
         Me.txtFolioIni.Name = "txtFolioIni"
-        Me.txtFolioIni.Size = New System.Drawing.Size(100, 13)
+        Me.txtFolioIni.Size = New System.Drawing.Size(278, 13)
         Me.txtFolioIni.TabIndex = 7
         'Label7
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(211, -19)
+        Me.Label7.Location = New System.Drawing.Point(8, 60)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(51, 13)
         Me.Label7.TabIndex = 11
@@ -385,7 +385,7 @@ Partial Class FrmRptIng22
         Me.Label8.BackColor = System.Drawing.Color.Transparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label8.Location = New System.Drawing.Point(211, 21)
+        Me.Label8.Location = New System.Drawing.Point(8, 32)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(57, 13)
         Me.Label8.TabIndex = 14
@@ -397,17 +397,17 @@ Partial Class FrmRptIng22
         Me.Panel15.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel15.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel15.Controls.Add(Me.chkFolioOP)
-        Me.Panel15.Location = New System.Drawing.Point(0, 0)
+        Me.Panel15.Location = New System.Drawing.Point(1, 0)
         Me.Panel15.Name = "Panel15"
-        Me.Panel15.Size = New System.Drawing.Size(195, 25)
+        Me.Panel15.Size = New System.Drawing.Size(433, 20)
         Me.Panel15.TabIndex = 9
         'chkFolioOP
         Me.chkFolioOP.BackColor = System.Drawing.Color.Transparent
         Me.chkFolioOP.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkFolioOP.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkFolioOP.Location = New System.Drawing.Point(3, 2)
+        Me.chkFolioOP.Location = New System.Drawing.Point(3, 1)
         Me.chkFolioOP.Name = "chkFolioOP"
-        Me.chkFolioOP.Size = New System.Drawing.Size(189, 20)
+        Me.chkFolioOP.Size = New System.Drawing.Size(300, 18)
         Me.chkFolioOP.TabIndex = 10
         Me.chkFolioOP.Text = "Rango por folio OP"
         Me.chkFolioOP.UseVisualStyleBackColor = False
@@ -417,9 +417,9 @@ Partial Class FrmRptIng22
         Me.gb6.Controls.Add(Me.dtpFechaMovFin)
         Me.gb6.Controls.Add(Me.dtpFechaMovIni)
         Me.gb6.Controls.Add(Me.Panel12)
-        Me.gb6.Location = New System.Drawing.Point(3, 72)
+        Me.gb6.Location = New System.Drawing.Point(3, 218)
         Me.gb6.Name = "gb6"
-        Me.gb6.Size = New System.Drawing.Size(204, 69)
+        Me.gb6.Size = New System.Drawing.Size(435, 62)
         Me.gb6.TabIndex = 44
         Me.gb6.TabStop = False
         'Label9
@@ -427,7 +427,7 @@ Partial Class FrmRptIng22
         Me.Label9.BackColor = System.Drawing.Color.Transparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label9.Location = New System.Drawing.Point(229, 46)
+        Me.Label9.Location = New System.Drawing.Point(220, 35)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(67, 13)
         Me.Label9.TabIndex = 11
@@ -437,22 +437,22 @@ Partial Class FrmRptIng22
         Me.Label10.BackColor = System.Drawing.Color.Transparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label10.Location = New System.Drawing.Point(274, 71)
+        Me.Label10.Location = New System.Drawing.Point(8, 35)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(68, 13)
         Me.Label10.TabIndex = 13
         Me.Label10.Text = "Fecha inicial:"
         'dtpFechaMovFin
         Me.dtpFechaMovFin.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaMovFin.Location = New System.Drawing.Point(310, 41)
+        Me.dtpFechaMovFin.Location = New System.Drawing.Point(295, 31)
         Me.dtpFechaMovFin.Name = "dtpFechaMovFin"
-        Me.dtpFechaMovFin.Size = New System.Drawing.Size(100, 20)
+        Me.dtpFechaMovFin.Size = New System.Drawing.Size(120, 20)
         Me.dtpFechaMovFin.TabIndex = 9
         'dtpFechaMovIni
         Me.dtpFechaMovIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaMovIni.Location = New System.Drawing.Point(321, 67)
+        Me.dtpFechaMovIni.Location = New System.Drawing.Point(90, 31)
         Me.dtpFechaMovIni.Name = "dtpFechaMovIni"
-        Me.dtpFechaMovIni.Size = New System.Drawing.Size(89, 20)
+        Me.dtpFechaMovIni.Size = New System.Drawing.Size(120, 20)
         Me.dtpFechaMovIni.TabIndex = 5
         'Panel12
         Me.Panel12.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
@@ -463,15 +463,15 @@ Partial Class FrmRptIng22
         Me.Panel12.Controls.Add(Me.chkFechaMov)
         Me.Panel12.Location = New System.Drawing.Point(1, 0)
         Me.Panel12.Name = "Panel12"
-        Me.Panel12.Size = New System.Drawing.Size(607, 20)
+        Me.Panel12.Size = New System.Drawing.Size(433, 20)
         Me.Panel12.TabIndex = 1
         'chkFechaMov
         Me.chkFechaMov.BackColor = System.Drawing.Color.Transparent
         Me.chkFechaMov.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkFechaMov.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkFechaMov.Location = New System.Drawing.Point(90, 1)
+        Me.chkFechaMov.Location = New System.Drawing.Point(3, 1)
         Me.chkFechaMov.Name = "chkFechaMov"
-        Me.chkFechaMov.Size = New System.Drawing.Size(433, 18)
+        Me.chkFechaMov.Size = New System.Drawing.Size(300, 18)
         Me.chkFechaMov.TabIndex = 10
         Me.chkFechaMov.Text = "Rango por fecha de movimiento"
         Me.chkFechaMov.UseVisualStyleBackColor = False
@@ -481,7 +481,7 @@ Partial Class FrmRptIng22
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.PicMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(29, 152)
+        Me.pnlMsg.Location = New System.Drawing.Point(3, 380)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(569, 36)
         Me.pnlMsg.TabIndex = 0
@@ -517,9 +517,9 @@ Partial Class FrmRptIng22
         Me.gb4.Controls.Add(Me.Label1)
         Me.gb4.Controls.Add(Me.Label2)
         Me.gb4.Controls.Add(Me.Panel2)
-        Me.gb4.Location = New System.Drawing.Point(66, 658)
+        Me.gb4.Location = New System.Drawing.Point(445, 244)
         Me.gb4.Name = "gb4"
-        Me.gb4.Size = New System.Drawing.Size(492, 98)
+        Me.gb4.Size = New System.Drawing.Size(435, 88)
         Me.gb4.TabIndex = 43
         Me.gb4.TabStop = False
         'txtLoteComFinId
@@ -537,7 +537,7 @@ Partial Class FrmRptIng22
         'btnLoteComFin
         Me.btnLoteComFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnLoteComFin.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnLoteComFin.Location = New System.Drawing.Point(368, 48)
+        Me.btnLoteComFin.Location = New System.Drawing.Point(388, 55)
         Me.btnLoteComFin.Name = "btnLoteComFin"
         Me.btnLoteComFin.Size = New System.Drawing.Size(34, 22)
         Me.btnLoteComFin.TabIndex = 13
@@ -547,7 +547,7 @@ Partial Class FrmRptIng22
         'btnLoteComIni
         Me.btnLoteComIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnLoteComIni.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnLoteComIni.Location = New System.Drawing.Point(368, 25)
+        Me.btnLoteComIni.Location = New System.Drawing.Point(388, 27)
         Me.btnLoteComIni.Name = "btnLoteComIni"
         Me.btnLoteComIni.Size = New System.Drawing.Size(34, 22)
         Me.btnLoteComIni.TabIndex = 12
@@ -556,40 +556,40 @@ Partial Class FrmRptIng22
         Me.btnLoteComIni.UseVisualStyleBackColor = True
         'Panel10
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel10.Location = New System.Drawing.Point(64, 119)
+        Me.Panel10.Location = New System.Drawing.Point(100, 56)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.Size = New System.Drawing.Size(296, 68)
+        Me.Panel10.Size = New System.Drawing.Size(283, 21)
         Me.Panel10.TabIndex = 34
         'txtLoteComFin
         Me.txtLoteComFin.BackColor = System.Drawing.SystemColors.Control
         Me.txtLoteComFin.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtLoteComFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtLoteComFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtLoteComFin.Location = New System.Drawing.Point(171, 147)
+        Me.txtLoteComFin.Location = New System.Drawing.Point(102, 59)
         Me.txtLoteComFin.Name = "txtLoteComFin"
-        Me.txtLoteComFin.Size = New System.Drawing.Size(300, 19)
+        Me.txtLoteComFin.Size = New System.Drawing.Size(278, 13)
         Me.txtLoteComFin.TabIndex = 34
         'Panel11
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(68, 47)
+        Me.Panel11.Location = New System.Drawing.Point(100, 28)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(398, 1)
+        Me.Panel11.Size = New System.Drawing.Size(283, 21)
         Me.Panel11.TabIndex = 29
         'txtLoteComIni
         Me.txtLoteComIni.BackColor = System.Drawing.SystemColors.Control
         Me.txtLoteComIni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtLoteComIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtLoteComIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtLoteComIni.Location = New System.Drawing.Point(172, 71)
+        Me.txtLoteComIni.Location = New System.Drawing.Point(102, 31)
         Me.txtLoteComIni.Name = "txtLoteComIni"
-        Me.txtLoteComIni.Size = New System.Drawing.Size(297, 19)
+        Me.txtLoteComIni.Size = New System.Drawing.Size(278, 13)
         Me.txtLoteComIni.TabIndex = 25
         'Label4
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.Color.Transparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label4.Location = New System.Drawing.Point(172, 105)
+        Me.Label4.Location = New System.Drawing.Point(102, 59)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(68, 13)
         Me.Label4.TabIndex = 28
@@ -599,7 +599,7 @@ Partial Class FrmRptIng22
         Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label1.Location = New System.Drawing.Point(172, 131)
+        Me.Label1.Location = New System.Drawing.Point(8, 60)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(58, 13)
         Me.Label1.TabIndex = 31
@@ -609,7 +609,7 @@ Partial Class FrmRptIng22
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label2.Location = New System.Drawing.Point(173, 55)
+        Me.Label2.Location = New System.Drawing.Point(8, 32)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(61, 13)
         Me.Label2.TabIndex = 32
@@ -621,17 +621,17 @@ Partial Class FrmRptIng22
         Me.Panel2.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel2.Controls.Add(Me.chkLoteCom)
-        Me.Panel2.Location = New System.Drawing.Point(65, 0)
+        Me.Panel2.Location = New System.Drawing.Point(1, 0)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(414, 35)
+        Me.Panel2.Size = New System.Drawing.Size(433, 20)
         Me.Panel2.TabIndex = 9
         'chkLoteCom
         Me.chkLoteCom.BackColor = System.Drawing.Color.Transparent
         Me.chkLoteCom.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkLoteCom.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkLoteCom.Location = New System.Drawing.Point(11, 3)
+        Me.chkLoteCom.Location = New System.Drawing.Point(3, 1)
         Me.chkLoteCom.Name = "chkLoteCom"
-        Me.chkLoteCom.Size = New System.Drawing.Size(393, 17)
+        Me.chkLoteCom.Size = New System.Drawing.Size(300, 18)
         Me.chkLoteCom.TabIndex = 10
         Me.chkLoteCom.Text = "Rango por lote comercial"
         Me.chkLoteCom.UseVisualStyleBackColor = False
@@ -648,9 +648,9 @@ Partial Class FrmRptIng22
         Me.gb3.Controls.Add(Me.Label5)
         Me.gb3.Controls.Add(Me.Label6)
         Me.gb3.Controls.Add(Me.Panel5)
-        Me.gb3.Location = New System.Drawing.Point(66, 543)
+        Me.gb3.Location = New System.Drawing.Point(445, 152)
         Me.gb3.Name = "gb3"
-        Me.gb3.Size = New System.Drawing.Size(492, 101)
+        Me.gb3.Size = New System.Drawing.Size(435, 88)
         Me.gb3.TabIndex = 3
         Me.gb3.TabStop = False
         'txtLoteProdFinId
@@ -670,7 +670,7 @@ Partial Class FrmRptIng22
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label3.Location = New System.Drawing.Point(447, 53)
+        Me.Label3.Location = New System.Drawing.Point(8, 60)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(58, 13)
         Me.Label3.TabIndex = 13
@@ -678,7 +678,7 @@ Partial Class FrmRptIng22
         'btnLoteProdFin
         Me.btnLoteProdFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnLoteProdFin.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnLoteProdFin.Location = New System.Drawing.Point(76, 132)
+        Me.btnLoteProdFin.Location = New System.Drawing.Point(388, 55)
         Me.btnLoteProdFin.Name = "btnLoteProdFin"
         Me.btnLoteProdFin.Size = New System.Drawing.Size(34, 22)
         Me.btnLoteProdFin.TabIndex = 8
@@ -688,7 +688,7 @@ Partial Class FrmRptIng22
         'btnLoteProdIni
         Me.btnLoteProdIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnLoteProdIni.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnLoteProdIni.Location = New System.Drawing.Point(64, 78)
+        Me.btnLoteProdIni.Location = New System.Drawing.Point(388, 27)
         Me.btnLoteProdIni.Name = "btnLoteProdIni"
         Me.btnLoteProdIni.Size = New System.Drawing.Size(34, 22)
         Me.btnLoteProdIni.TabIndex = 6
@@ -697,40 +697,40 @@ Partial Class FrmRptIng22
         Me.btnLoteProdIni.UseVisualStyleBackColor = True
         'Panel8
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(188, 132)
+        Me.Panel8.Location = New System.Drawing.Point(100, 56)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(205, 23)
+        Me.Panel8.Size = New System.Drawing.Size(283, 21)
         Me.Panel8.TabIndex = 27
         'txtLoteProdFin
         Me.txtLoteProdFin.BackColor = System.Drawing.SystemColors.Control
         Me.txtLoteProdFin.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtLoteProdFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtLoteProdFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtLoteProdFin.Location = New System.Drawing.Point(189, 135)
+        Me.txtLoteProdFin.Location = New System.Drawing.Point(102, 59)
         Me.txtLoteProdFin.Name = "txtLoteProdFin"
-        Me.txtLoteProdFin.Size = New System.Drawing.Size(202, 13)
+        Me.txtLoteProdFin.Size = New System.Drawing.Size(278, 13)
         Me.txtLoteProdFin.TabIndex = 9
         'Panel9
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel9.Location = New System.Drawing.Point(439, 132)
+        Me.Panel9.Location = New System.Drawing.Point(100, 28)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(46, 1)
+        Me.Panel9.Size = New System.Drawing.Size(283, 21)
         Me.Panel9.TabIndex = 25
         'txtLoteProdIni
         Me.txtLoteProdIni.BackColor = System.Drawing.SystemColors.Control
         Me.txtLoteProdIni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtLoteProdIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtLoteProdIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtLoteProdIni.Location = New System.Drawing.Point(440, 71)
+        Me.txtLoteProdIni.Location = New System.Drawing.Point(102, 31)
         Me.txtLoteProdIni.Name = "txtLoteProdIni"
-        Me.txtLoteProdIni.Size = New System.Drawing.Size(44, 13)
+        Me.txtLoteProdIni.Size = New System.Drawing.Size(278, 13)
         Me.txtLoteProdIni.TabIndex = 5
         'Label5
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label5.Location = New System.Drawing.Point(190, 103)
+        Me.Label5.Location = New System.Drawing.Point(102, 59)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(68, 13)
         Me.Label5.TabIndex = 16
@@ -740,7 +740,7 @@ Partial Class FrmRptIng22
         Me.Label6.BackColor = System.Drawing.Color.Transparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label6.Location = New System.Drawing.Point(190, 52)
+        Me.Label6.Location = New System.Drawing.Point(8, 32)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(61, 13)
         Me.Label6.TabIndex = 17
@@ -752,17 +752,17 @@ Partial Class FrmRptIng22
         Me.Panel5.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel5.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel5.Controls.Add(Me.chkLoteProd)
-        Me.Panel5.Location = New System.Drawing.Point(380, 0)
+        Me.Panel5.Location = New System.Drawing.Point(1, 0)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(103, 25)
+        Me.Panel5.Size = New System.Drawing.Size(433, 20)
         Me.Panel5.TabIndex = 10
         'chkLoteProd
         Me.chkLoteProd.BackColor = System.Drawing.Color.Transparent
         Me.chkLoteProd.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkLoteProd.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkLoteProd.Location = New System.Drawing.Point(-1, 3)
+        Me.chkLoteProd.Location = New System.Drawing.Point(3, 1)
         Me.chkLoteProd.Name = "chkLoteProd"
-        Me.chkLoteProd.Size = New System.Drawing.Size(104, 18)
+        Me.chkLoteProd.Size = New System.Drawing.Size(300, 18)
         Me.chkLoteProd.TabIndex = 18
         Me.chkLoteProd.Text = "Rango por lote productivo"
         Me.chkLoteProd.UseVisualStyleBackColor = False
@@ -778,9 +778,9 @@ Partial Class FrmRptIng22
         Me.gb2.Controls.Add(Me.Label19)
         Me.gb2.Controls.Add(Me.Label13)
         Me.gb2.Controls.Add(Me.Panel4)
-        Me.gb2.Location = New System.Drawing.Point(490, 433)
+        Me.gb2.Location = New System.Drawing.Point(445, 60)
         Me.gb2.Name = "gb2"
-        Me.gb2.Size = New System.Drawing.Size(419, 101)
+        Me.gb2.Size = New System.Drawing.Size(435, 88)
         Me.gb2.TabIndex = 5
         Me.gb2.TabStop = False
         'txtProdPadreFinId
@@ -798,7 +798,7 @@ Partial Class FrmRptIng22
         'btnProdPadreFin
         Me.btnProdPadreFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProdPadreFin.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnProdPadreFin.Location = New System.Drawing.Point(334, 16)
+        Me.btnProdPadreFin.Location = New System.Drawing.Point(388, 55)
         Me.btnProdPadreFin.Name = "btnProdPadreFin"
         Me.btnProdPadreFin.Size = New System.Drawing.Size(34, 22)
         Me.btnProdPadreFin.TabIndex = 8
@@ -808,7 +808,7 @@ Partial Class FrmRptIng22
         'btnProdPadreIni
         Me.btnProdPadreIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProdPadreIni.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnProdPadreIni.Location = New System.Drawing.Point(212, 14)
+        Me.btnProdPadreIni.Location = New System.Drawing.Point(388, 27)
         Me.btnProdPadreIni.Name = "btnProdPadreIni"
         Me.btnProdPadreIni.Size = New System.Drawing.Size(34, 22)
         Me.btnProdPadreIni.TabIndex = 6
@@ -817,40 +817,40 @@ Partial Class FrmRptIng22
         Me.btnProdPadreIni.UseVisualStyleBackColor = True
         'Panel7
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(6, -89)
+        Me.Panel7.Location = New System.Drawing.Point(100, 56)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(413, 1)
+        Me.Panel7.Size = New System.Drawing.Size(283, 21)
         Me.Panel7.TabIndex = 29
         'txtProdPadreFin
         Me.txtProdPadreFin.BackColor = System.Drawing.SystemColors.Control
         Me.txtProdPadreFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtProdPadreFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtProdPadreFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtProdPadreFin.Location = New System.Drawing.Point(332, -88)
+        Me.txtProdPadreFin.Location = New System.Drawing.Point(102, 59)
         Me.txtProdPadreFin.Name = "txtProdPadreFin"
-        Me.txtProdPadreFin.Size = New System.Drawing.Size(39, 13)
+        Me.txtProdPadreFin.Size = New System.Drawing.Size(278, 13)
         Me.txtProdPadreFin.TabIndex = 11
         'Panel6
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(212, 39)
+        Me.Panel6.Location = New System.Drawing.Point(100, 28)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(203, 1)
+        Me.Panel6.Size = New System.Drawing.Size(283, 21)
         Me.Panel6.TabIndex = 28
         'txtProdPadreIni
         Me.txtProdPadreIni.BackColor = System.Drawing.SystemColors.Control
         Me.txtProdPadreIni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtProdPadreIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtProdPadreIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtProdPadreIni.Location = New System.Drawing.Point(213, -66)
+        Me.txtProdPadreIni.Location = New System.Drawing.Point(102, 31)
         Me.txtProdPadreIni.Name = "txtProdPadreIni"
-        Me.txtProdPadreIni.Size = New System.Drawing.Size(358, 13)
+        Me.txtProdPadreIni.Size = New System.Drawing.Size(278, 13)
         Me.txtProdPadreIni.TabIndex = 7
         'Label19
         Me.Label19.AutoSize = True
         Me.Label19.BackColor = System.Drawing.Color.Transparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label19.Location = New System.Drawing.Point(226, -80)
+        Me.Label19.Location = New System.Drawing.Point(8, 60)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(66, 13)
         Me.Label19.TabIndex = 15
@@ -860,7 +860,7 @@ Partial Class FrmRptIng22
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label13.Location = New System.Drawing.Point(212, 19)
+        Me.Label13.Location = New System.Drawing.Point(8, 32)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(69, 13)
         Me.Label13.TabIndex = 30
@@ -871,17 +871,17 @@ Partial Class FrmRptIng22
         Me.Panel4.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel4.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel4.Controls.Add(Me.chkProdPadre)
-        Me.Panel4.Location = New System.Drawing.Point(69, 0)
+        Me.Panel4.Location = New System.Drawing.Point(1, 0)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(342, 20)
+        Me.Panel4.Size = New System.Drawing.Size(433, 20)
         Me.Panel4.TabIndex = 1
         'chkProdPadre
         Me.chkProdPadre.BackColor = System.Drawing.Color.Transparent
         Me.chkProdPadre.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkProdPadre.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkProdPadre.Location = New System.Drawing.Point(-2, 3)
+        Me.chkProdPadre.Location = New System.Drawing.Point(3, 1)
         Me.chkProdPadre.Name = "chkProdPadre"
-        Me.chkProdPadre.Size = New System.Drawing.Size(345, 19)
+        Me.chkProdPadre.Size = New System.Drawing.Size(300, 18)
         Me.chkProdPadre.TabIndex = 19
         Me.chkProdPadre.Text = "Rango por producto padre"
         Me.chkProdPadre.UseVisualStyleBackColor = False
@@ -891,9 +891,9 @@ Partial Class FrmRptIng22
         Me.gb1.Controls.Add(Me.dtpFechaOpFin)
         Me.gb1.Controls.Add(Me.dtpFechaOPIni)
         Me.gb1.Controls.Add(Me.Panel3)
-        Me.gb1.Location = New System.Drawing.Point(3, 333)
+        Me.gb1.Location = New System.Drawing.Point(3, 152)
         Me.gb1.Name = "gb1"
-        Me.gb1.Size = New System.Drawing.Size(771, 79)
+        Me.gb1.Size = New System.Drawing.Size(435, 62)
         Me.gb1.TabIndex = 1
         Me.gb1.TabStop = False
         'Label21
@@ -901,7 +901,7 @@ Partial Class FrmRptIng22
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(212, 52)
+        Me.Label21.Location = New System.Drawing.Point(220, 35)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(67, 13)
         Me.Label21.TabIndex = 11
@@ -911,22 +911,22 @@ Partial Class FrmRptIng22
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(724, 77)
+        Me.Label20.Location = New System.Drawing.Point(8, 35)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(68, 13)
         Me.Label20.TabIndex = 13
         Me.Label20.Text = "Fecha inicial:"
         'dtpFechaOpFin
         Me.dtpFechaOpFin.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaOpFin.Location = New System.Drawing.Point(235, 48)
+        Me.dtpFechaOpFin.Location = New System.Drawing.Point(295, 31)
         Me.dtpFechaOpFin.Name = "dtpFechaOpFin"
-        Me.dtpFechaOpFin.Size = New System.Drawing.Size(161, 20)
+        Me.dtpFechaOpFin.Size = New System.Drawing.Size(120, 20)
         Me.dtpFechaOpFin.TabIndex = 9
         'dtpFechaOPIni
         Me.dtpFechaOPIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaOPIni.Location = New System.Drawing.Point(267, 73)
+        Me.dtpFechaOPIni.Location = New System.Drawing.Point(90, 31)
         Me.dtpFechaOPIni.Name = "dtpFechaOPIni"
-        Me.dtpFechaOPIni.Size = New System.Drawing.Size(152, 20)
+        Me.dtpFechaOPIni.Size = New System.Drawing.Size(120, 20)
         Me.dtpFechaOPIni.TabIndex = 5
         'Panel3
         Me.Panel3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -934,17 +934,17 @@ Partial Class FrmRptIng22
         Me.Panel3.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel3.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel3.Controls.Add(Me.chkFechaOP)
-        Me.Panel3.Location = New System.Drawing.Point(141, 19)
+        Me.Panel3.Location = New System.Drawing.Point(1, 0)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(610, 20)
+        Me.Panel3.Size = New System.Drawing.Size(433, 20)
         Me.Panel3.TabIndex = 7
         'chkFechaOP
         Me.chkFechaOP.BackColor = System.Drawing.Color.Transparent
         Me.chkFechaOP.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkFechaOP.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.chkFechaOP.Location = New System.Drawing.Point(45, 3)
+        Me.chkFechaOP.Location = New System.Drawing.Point(3, 1)
         Me.chkFechaOP.Name = "chkFechaOP"
-        Me.chkFechaOP.Size = New System.Drawing.Size(189, 17)
+        Me.chkFechaOP.Size = New System.Drawing.Size(300, 18)
         Me.chkFechaOP.TabIndex = 10
         Me.chkFechaOP.Text = "Rango por fecha OP"
         Me.chkFechaOP.UseVisualStyleBackColor = False
@@ -962,7 +962,7 @@ Partial Class FrmRptIng22
         Me.lblTitulo.BackColor = System.Drawing.Color.Transparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.lblTitulo.Location = New System.Drawing.Point(66, 9)
+        Me.lblTitulo.Location = New System.Drawing.Point(230, 22)
         Me.lblTitulo.Name = "lblTitulo"
         Me.lblTitulo.Size = New System.Drawing.Size(342, 21)
         Me.lblTitulo.TabIndex = 1

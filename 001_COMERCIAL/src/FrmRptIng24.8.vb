@@ -6,8 +6,9 @@ Partial Public Class FrmRptIng24
         Servidor = 1
     End Enum
 
-    ' Globals this report reads: history-close flag (0 = no closed history, range panel hidden)
+    ' Globals this report reads: history-close flag (0 = no closed history, range panel hidden);
+    ' nothing in the program clears it, so the range panel shows.
     Private NotInheritable Class clsVariablesGlobales
-        Public Shared iHis_CIERRE As Integer = 0
+        Public Shared iHis_CIERRE As Integer = 1
     End Class
 End Class

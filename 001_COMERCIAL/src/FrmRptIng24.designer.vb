@@ -122,7 +122,7 @@ Partial Class FrmRptIng24
         Me.grb01.Controls.Add(Me.Panel30)
         Me.grb01.Location = New System.Drawing.Point(2, 35)
         Me.grb01.Name = "grb01"
-        Me.grb01.Size = New System.Drawing.Size(639, 73)
+        Me.grb01.Size = New System.Drawing.Size(639, 85)
         Me.grb01.TabIndex = 6
         Me.grb01.TabStop = False
         '
@@ -131,9 +131,9 @@ Partial Class FrmRptIng24
         Me.cmbFolioInicio.DisplayMember = "folio"
         Me.cmbFolioInicio.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbFolioInicio.FormattingEnabled = True
-        Me.cmbFolioInicio.Location = New System.Drawing.Point(409, 13)
+        Me.cmbFolioInicio.Location = New System.Drawing.Point(67, 29)
         Me.cmbFolioInicio.Name = "cmbFolioInicio"
-        Me.cmbFolioInicio.Size = New System.Drawing.Size(203, 24)
+        Me.cmbFolioInicio.Size = New System.Drawing.Size(297, 24)
         Me.cmbFolioInicio.TabIndex = 3
         '
         'cmbFolioFin
@@ -144,7 +144,7 @@ Partial Class FrmRptIng24
         Me.cmbFolioFin.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbFolioFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbFolioFin.FormattingEnabled = True
-        Me.cmbFolioFin.Location = New System.Drawing.Point(67, 13)
+        Me.cmbFolioFin.Location = New System.Drawing.Point(67, 56)
         Me.cmbFolioFin.Name = "cmbFolioFin"
         Me.cmbFolioFin.Size = New System.Drawing.Size(297, 24)
         Me.cmbFolioFin.TabIndex = 4
@@ -155,7 +155,7 @@ Partial Class FrmRptIng24
         Me.Label18.BackColor = System.Drawing.Color.Transparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label18.Location = New System.Drawing.Point(359, 14)
+        Me.Label18.Location = New System.Drawing.Point(370, 32)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(77, 13)
         Me.Label18.TabIndex = 67
@@ -167,7 +167,7 @@ Partial Class FrmRptIng24
         Me.Label19.BackColor = System.Drawing.Color.Transparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label19.Location = New System.Drawing.Point(20, 45)
+        Me.Label19.Location = New System.Drawing.Point(20, 59)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(42, 13)
         Me.Label19.TabIndex = 65
@@ -179,7 +179,7 @@ Partial Class FrmRptIng24
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(361, 47)
+        Me.Label7.Location = New System.Drawing.Point(370, 59)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(73, 13)
         Me.Label7.TabIndex = 6
@@ -191,7 +191,7 @@ Partial Class FrmRptIng24
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label13.Location = New System.Drawing.Point(18, 14)
+        Me.Label13.Location = New System.Drawing.Point(18, 32)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(44, 13)
         Me.Label13.TabIndex = 62
@@ -199,14 +199,14 @@ Partial Class FrmRptIng24
         '
         'Panel30
         '
-        Me.Panel30.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.Panel30.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel30.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel30.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel30.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel30.Controls.Add(Me.rdbFolio)
-        Me.Panel30.Location = New System.Drawing.Point(-328, 0)
+        Me.Panel30.Location = New System.Drawing.Point(3, 0)
         Me.Panel30.Name = "Panel30"
-        Me.Panel30.Size = New System.Drawing.Size(315, 21)
+        Me.Panel30.Size = New System.Drawing.Size(315, 24)
         Me.Panel30.TabIndex = 0
         '
         'rdbFolio
@@ -214,9 +214,9 @@ Partial Class FrmRptIng24
         Me.rdbFolio.BackColor = System.Drawing.Color.Transparent
         Me.rdbFolio.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFolio.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFolio.Location = New System.Drawing.Point(8, 1)
+        Me.rdbFolio.Location = New System.Drawing.Point(6, 2)
         Me.rdbFolio.Name = "rdbFolio"
-        Me.rdbFolio.Size = New System.Drawing.Size(225, 24)
+        Me.rdbFolio.Size = New System.Drawing.Size(225, 19)
         Me.rdbFolio.TabIndex = 0
         Me.rdbFolio.TabStop = True
         Me.rdbFolio.Text = "Rango de folios"
@@ -229,7 +229,7 @@ Partial Class FrmRptIng24
         Me.grb02.Controls.Add(Me.dtpFechaF)
         Me.grb02.Controls.Add(Me.dtpFechaI)
         Me.grb02.Controls.Add(Me.Panel31)
-        Me.grb02.Location = New System.Drawing.Point(8, 109)
+        Me.grb02.Location = New System.Drawing.Point(8, 122)
         Me.grb02.Name = "grb02"
         Me.grb02.Size = New System.Drawing.Size(639, 80)
         Me.grb02.TabIndex = 7
@@ -277,14 +277,14 @@ Partial Class FrmRptIng24
         '
         'Panel31
         '
-        Me.Panel31.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.Panel31.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel31.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel31.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel31.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel31.Controls.Add(Me.rdbFecha)
-        Me.Panel31.Location = New System.Drawing.Point(-315, 0)
+        Me.Panel31.Location = New System.Drawing.Point(3, 0)
         Me.Panel31.Name = "Panel31"
-        Me.Panel31.Size = New System.Drawing.Size(340, 19)
+        Me.Panel31.Size = New System.Drawing.Size(340, 24)
         Me.Panel31.TabIndex = 2
         '
         'rdbFecha
@@ -292,9 +292,9 @@ Partial Class FrmRptIng24
         Me.rdbFecha.BackColor = System.Drawing.Color.Transparent
         Me.rdbFecha.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFecha.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFecha.Location = New System.Drawing.Point(5, 0)
+        Me.rdbFecha.Location = New System.Drawing.Point(6, 2)
         Me.rdbFecha.Name = "rdbFecha"
-        Me.rdbFecha.Size = New System.Drawing.Size(230, 21)
+        Me.rdbFecha.Size = New System.Drawing.Size(230, 19)
         Me.rdbFecha.TabIndex = 0
         Me.rdbFecha.TabStop = True
         Me.rdbFecha.Text = "Rango por Fecha"
@@ -310,7 +310,7 @@ Partial Class FrmRptIng24
         Me.GroupBox1.Controls.Add(Me.btnAgregaTodo)
         Me.GroupBox1.Controls.Add(Me.btnAgregaUno)
         Me.GroupBox1.Controls.Add(Me.Panel1)
-        Me.GroupBox1.Location = New System.Drawing.Point(1, 195)
+        Me.GroupBox1.Location = New System.Drawing.Point(1, 207)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(637, 276)
         Me.GroupBox1.TabIndex = 7
@@ -425,7 +425,7 @@ Partial Class FrmRptIng24
         Me.dgvFuente.RowHeadersDefaultCellStyle = DataGridViewCellStyle6
         Me.dgvFuente.RowHeadersVisible = False
         Me.dgvFuente.RowHeadersWidth = 16
-        Me.dgvFuente.Size = New System.Drawing.Size(302, 242)
+        Me.dgvFuente.Size = New System.Drawing.Size(265, 242)
         Me.dgvFuente.TabIndex = 2
         '
         'DataGridViewTextBoxColumn10
@@ -649,49 +649,49 @@ Partial Class FrmRptIng24
         'btnRegresaTodo
         '
         Me.btnRegresaTodo.Image = CType(resources.GetObject("btnRegresaTodo.Image"), System.Drawing.Image)
-        Me.btnRegresaTodo.Location = New System.Drawing.Point(284, 164)
+        Me.btnRegresaTodo.Location = New System.Drawing.Point(282, 164)
         Me.btnRegresaTodo.Name = "btnRegresaTodo"
-        Me.btnRegresaTodo.Size = New System.Drawing.Size(31, 24)
+        Me.btnRegresaTodo.Size = New System.Drawing.Size(35, 24)
         Me.btnRegresaTodo.TabIndex = 10
         Me.btnRegresaTodo.UseVisualStyleBackColor = True
         '
         'btnRegresaUno
         '
         Me.btnRegresaUno.Image = CType(resources.GetObject("btnRegresaUno.Image"), System.Drawing.Image)
-        Me.btnRegresaUno.Location = New System.Drawing.Point(283, 132)
+        Me.btnRegresaUno.Location = New System.Drawing.Point(282, 132)
         Me.btnRegresaUno.Name = "btnRegresaUno"
-        Me.btnRegresaUno.Size = New System.Drawing.Size(31, 24)
+        Me.btnRegresaUno.Size = New System.Drawing.Size(35, 24)
         Me.btnRegresaUno.TabIndex = 11
         Me.btnRegresaUno.UseVisualStyleBackColor = True
         '
         'btnAgregaTodo
         '
         Me.btnAgregaTodo.Image = CType(resources.GetObject("btnAgregaTodo.Image"), System.Drawing.Image)
-        Me.btnAgregaTodo.Location = New System.Drawing.Point(284, 101)
+        Me.btnAgregaTodo.Location = New System.Drawing.Point(282, 101)
         Me.btnAgregaTodo.Name = "btnAgregaTodo"
-        Me.btnAgregaTodo.Size = New System.Drawing.Size(31, 25)
+        Me.btnAgregaTodo.Size = New System.Drawing.Size(35, 25)
         Me.btnAgregaTodo.TabIndex = 10
         Me.btnAgregaTodo.UseVisualStyleBackColor = True
         '
         'btnAgregaUno
         '
         Me.btnAgregaUno.Image = CType(resources.GetObject("btnAgregaUno.Image"), System.Drawing.Image)
-        Me.btnAgregaUno.Location = New System.Drawing.Point(284, 70)
+        Me.btnAgregaUno.Location = New System.Drawing.Point(282, 70)
         Me.btnAgregaUno.Name = "btnAgregaUno"
-        Me.btnAgregaUno.Size = New System.Drawing.Size(31, 29)
+        Me.btnAgregaUno.Size = New System.Drawing.Size(35, 29)
         Me.btnAgregaUno.TabIndex = 12
         Me.btnAgregaUno.UseVisualStyleBackColor = True
         '
         'Panel1
         '
-        Me.Panel1.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.Panel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel1.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel1.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel1.Controls.Add(Me.rdbLibre)
-        Me.Panel1.Location = New System.Drawing.Point(-323, 0)
+        Me.Panel1.Location = New System.Drawing.Point(3, 0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(314, 16)
+        Me.Panel1.Size = New System.Drawing.Size(314, 24)
         Me.Panel1.TabIndex = 1
         '
         'rdbLibre
@@ -699,9 +699,9 @@ Partial Class FrmRptIng24
         Me.rdbLibre.BackColor = System.Drawing.Color.Transparent
         Me.rdbLibre.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbLibre.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbLibre.Location = New System.Drawing.Point(6, 4)
+        Me.rdbLibre.Location = New System.Drawing.Point(6, 2)
         Me.rdbLibre.Name = "rdbLibre"
-        Me.rdbLibre.Size = New System.Drawing.Size(228, 27)
+        Me.rdbLibre.Size = New System.Drawing.Size(228, 19)
         Me.rdbLibre.TabIndex = 0
         Me.rdbLibre.TabStop = True
         Me.rdbLibre.Text = "Selección libre"

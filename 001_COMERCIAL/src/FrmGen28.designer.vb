@@ -422,7 +422,7 @@ Partial Class FrmGen28
         Me.PnlRango.Controls.Add(Me.Panel13)
         Me.PnlRango.Location = New System.Drawing.Point(137, 410)
         Me.PnlRango.Name = "PnlRango"
-        Me.PnlRango.Size = New System.Drawing.Size(1114, 571)
+        Me.PnlRango.Size = New System.Drawing.Size(1045, 571)
         Me.PnlRango.TabIndex = 3
         Me.PnlRango.Visible = False
         '
@@ -514,9 +514,9 @@ Partial Class FrmGen28
         Me.grb03.Controls.Add(Me.btnRegresaUno)
         Me.grb03.Controls.Add(Me.btnAgregaTodo)
         Me.grb03.Controls.Add(Me.btnAgregaUno)
-        Me.grb03.Location = New System.Drawing.Point(130, 461)
+        Me.grb03.Location = New System.Drawing.Point(130, 400)
         Me.grb03.Name = "grb03"
-        Me.grb03.Size = New System.Drawing.Size(851, 99)
+        Me.grb03.Size = New System.Drawing.Size(870, 160)
         Me.grb03.TabIndex = 2
         Me.grb03.TabStop = False
         '
@@ -547,7 +547,7 @@ Partial Class FrmGen28
         DataGridViewCellStyle37.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle37.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDestino.DefaultCellStyle = DataGridViewCellStyle37
-        Me.dgvDestino.Location = New System.Drawing.Point(407, 12)
+        Me.dgvDestino.Location = New System.Drawing.Point(447, 12)
         Me.dgvDestino.Name = "dgvDestino"
         DataGridViewCellStyle38.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle38.BackColor = System.Drawing.SystemColors.Control
@@ -643,7 +643,7 @@ Partial Class FrmGen28
         'btnRegresaTodo
         '
         Me.btnRegresaTodo.Image = CType(resources.GetObject("btnRegresaTodo.Image"), System.Drawing.Image)
-        Me.btnRegresaTodo.Location = New System.Drawing.Point(813, 12)
+        Me.btnRegresaTodo.Location = New System.Drawing.Point(413, 12)
         Me.btnRegresaTodo.Name = "btnRegresaTodo"
         Me.btnRegresaTodo.Size = New System.Drawing.Size(28, 30)
         Me.btnRegresaTodo.TabIndex = 1
@@ -652,7 +652,7 @@ Partial Class FrmGen28
         'btnRegresaUno
         '
         Me.btnRegresaUno.Image = CType(resources.GetObject("btnRegresaUno.Image"), System.Drawing.Image)
-        Me.btnRegresaUno.Location = New System.Drawing.Point(813, 48)
+        Me.btnRegresaUno.Location = New System.Drawing.Point(413, 48)
         Me.btnRegresaUno.Name = "btnRegresaUno"
         Me.btnRegresaUno.Size = New System.Drawing.Size(28, 30)
         Me.btnRegresaUno.TabIndex = 1
@@ -661,7 +661,7 @@ Partial Class FrmGen28
         'btnAgregaTodo
         '
         Me.btnAgregaTodo.Image = CType(resources.GetObject("btnAgregaTodo.Image"), System.Drawing.Image)
-        Me.btnAgregaTodo.Location = New System.Drawing.Point(813, 84)
+        Me.btnAgregaTodo.Location = New System.Drawing.Point(413, 84)
         Me.btnAgregaTodo.Name = "btnAgregaTodo"
         Me.btnAgregaTodo.Size = New System.Drawing.Size(28, 30)
         Me.btnAgregaTodo.TabIndex = 1
@@ -670,7 +670,7 @@ Partial Class FrmGen28
         'btnAgregaUno
         '
         Me.btnAgregaUno.Image = CType(resources.GetObject("btnAgregaUno.Image"), System.Drawing.Image)
-        Me.btnAgregaUno.Location = New System.Drawing.Point(813, 120)
+        Me.btnAgregaUno.Location = New System.Drawing.Point(413, 120)
         Me.btnAgregaUno.Name = "btnAgregaUno"
         Me.btnAgregaUno.Size = New System.Drawing.Size(28, 30)
         Me.btnAgregaUno.TabIndex = 1

@@ -79,7 +79,7 @@ Public Class FrmGen28
 
             ' The designer places this panel elsewhere. Disabling the menu and the report keeps
             ' the panel as the only active area until Aceptar or Cancelar re-enables them.
-            PnlRango.Location = New Point(359, 93)
+            PnlRango.Location = New Point(7, 93)
             PnlRango.Visible = True
             pnlMenu.Enabled = False
             grbProrra.Enabled = False
@@ -244,7 +244,7 @@ Public Class FrmGen28
                 ' The avance text reads like "75% de 60". The last argument reads like "45.000 /
                 ' 60.0": the planned quantity has one decimal, no group separator and parentheses
                 ' for negatives.
-                Me.DtsReportes.Data.AddDataRow(codprod, dtComp(i)("CNOMBREPRODUCTO"), dtComp(i)("ordprod"), dtComp(i)("proceso"), CInt(porcentaje) & "% de " & CInt(dtComp(i)("cantidad")), porcentaje, dtComp(i)(7), dtComp(i)("sufijo"), FormatNumber(dtComp(i)("entregas"), 3) & " / " & FormatNumber(dtComp(i)("cantidad"), 1, TriState.False, TriState.True, TriState.False))
+                Me.DtsReportes.Data.AddDataRow(dtComp(i)("ordprod"), codprod, dtComp(i)("CNOMBREPRODUCTO"), dtComp(i)("proceso"), CInt(porcentaje) & "% de " & CInt(dtComp(i)("cantidad")), porcentaje, dtComp(i)("sufijo"), dtComp(i)(7), FormatNumber(dtComp(i)("entregas"), 3) & " / " & FormatNumber(dtComp(i)("cantidad"), 1, TriState.False, TriState.True, TriState.False))
             Next
             dgvOrdProd.Refresh()
             dgvOrdProd.PerformLayout()

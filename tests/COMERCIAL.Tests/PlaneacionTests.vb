@@ -169,8 +169,7 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             Dim datos As DataTable = CType(Campo(frm, "DtsReportes"), DataSet).Tables("Data")
             Dim renglon As DataRow = datos.Rows.Cast(Of DataRow).Single()
-            Assert.Equal("PT001", renglon(0).ToString)
-            Assert.Equal("40% de 5", renglon(4).ToString)
+            Assert.Equal({"9104->OP", "PT001", "40% de 5", "ABIERTA/ACTIVA"}, {renglon("ordpro"), renglon("codigo"), renglon("avance"), renglon("estatus")})
         End Using
                     End Sub)
         Sql("DELETE FROM procesos WHERE clave=@p0", "PLN28")

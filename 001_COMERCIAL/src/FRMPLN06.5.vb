@@ -191,6 +191,7 @@ Partial Public Class FrmPln06
             OdbConnection.GCampo3 = cmp3
             OdbConnection.Gtabla = tbl
             OdbConnection.GCondicion = cond
+            My.Forms.FrmGen002_Busquedas.cargaMiDT = cFND_noCargaMiDT
 
             f.Left = p2.X
 
@@ -209,9 +210,9 @@ Partial Public Class FrmPln06
         f.ShowDialog()
         ' The button is shown again once the modal dialog closes.
         btnGrid.Visible = True
-        ' The value read back depends on columna: codes for columns 0, 6 and quantity, and the
+        ' The value read back depends on columna: codes for the product, warehouse and quantity columns, and the
         ' description for column 4. Any other column returns "".
-        If columna = 0 Or columna = 6 Then
+        If columna = 0 Or columna = Calmacen.Index Then
             p = My.Forms.FrmGen002_Busquedas.GCodigo
         ElseIf columna = 4 Then
             p = My.Forms.FrmGen002_Busquedas.GDescripcion

@@ -108,8 +108,8 @@ Partial Public Class FrmPln06
             DgvPedidos.Rows.Add()
             ubicarCelda(0, 0)
             Txtserie.Focus()
-            ' Splitting stays disabled until a product line is available to split.
-            btnDivProd.Enabled = 0
+            ' A new order can be split; btnDivProd_Click checks for a line with a quantity.
+            btnDivProd.Enabled = 1
             txtFolio.Enabled = 1
             Txtserie.Enabled = 1
 

@@ -169,7 +169,7 @@ Partial Class FrmPln06
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(1315, 420)
+        Me.pnlMsg.Location = New System.Drawing.Point(680, 20)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(549, 25)
         Me.pnlMsg.TabIndex = 4
@@ -206,7 +206,7 @@ Partial Class FrmPln06
         Me.pnlOpciones.Controls.Add(Me.Label2)
         Me.pnlOpciones.Controls.Add(Me.lblEstado)
         Me.pnlOpciones.Controls.Add(Me.ToolStrip1)
-        Me.pnlOpciones.Location = New System.Drawing.Point(1664, 0)
+        Me.pnlOpciones.Location = New System.Drawing.Point(0, 0)
         Me.pnlOpciones.Name = "pnlOpciones"
         Me.pnlOpciones.Size = New System.Drawing.Size(652, 64)
         Me.pnlOpciones.TabIndex = 3
@@ -346,9 +346,9 @@ Partial Class FrmPln06
         Me.grbEncabezado.Controls.Add(Me.Label5)
         Me.grbEncabezado.Controls.Add(Me.Label4)
         Me.grbEncabezado.Controls.Add(Me.Label3)
-        Me.grbEncabezado.Location = New System.Drawing.Point(1013, 55)
+        Me.grbEncabezado.Location = New System.Drawing.Point(10, 66)
         Me.grbEncabezado.Name = "grbEncabezado"
-        Me.grbEncabezado.Size = New System.Drawing.Size(1629, 205)
+        Me.grbEncabezado.Size = New System.Drawing.Size(1690, 205)
         Me.grbEncabezado.TabIndex = 0
         Me.grbEncabezado.TabStop = False
         '
@@ -409,7 +409,7 @@ Partial Class FrmPln06
         'dtpFechaPed
         '
         Me.dtpFechaPed.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaPed.Location = New System.Drawing.Point(28, 130)
+        Me.dtpFechaPed.Location = New System.Drawing.Point(28, 32)
         Me.dtpFechaPed.Name = "dtpFechaPed"
         Me.dtpFechaPed.Size = New System.Drawing.Size(224, 20)
         Me.dtpFechaPed.TabIndex = 4
@@ -461,10 +461,10 @@ Partial Class FrmPln06
         Me.Panel3.Controls.Add(Me.Txtserie)
         Me.Panel3.Controls.Add(Me.Label21)
         Me.Panel3.Controls.Add(Me.Label10)
-        Me.Panel3.Controls.Add(Me.Panel5)
         Me.Panel3.Controls.Add(Me.btnFolio)
         Me.Panel3.Controls.Add(Me.txtFolio)
-        Me.Panel3.Location = New System.Drawing.Point(1318, 16)
+        Me.Panel3.Controls.Add(Me.Panel5)
+        Me.Panel3.Location = New System.Drawing.Point(260, 8)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(317, 100)
         Me.Panel3.TabIndex = 0
@@ -654,9 +654,9 @@ Partial Class FrmPln06
         Me.grbDetalle.Controls.Add(Me.btnGrid)
         Me.grbDetalle.Controls.Add(Me.Panel8)
         Me.grbDetalle.Controls.Add(Me.DgvPedidos)
-        Me.grbDetalle.Location = New System.Drawing.Point(222, 285)
+        Me.grbDetalle.Location = New System.Drawing.Point(10, 280)
         Me.grbDetalle.Name = "grbDetalle"
-        Me.grbDetalle.Size = New System.Drawing.Size(2217, 802)
+        Me.grbDetalle.Size = New System.Drawing.Size(1690, 640)
         Me.grbDetalle.TabIndex = 11
         Me.grbDetalle.TabStop = False
         '
@@ -711,7 +711,7 @@ Partial Class FrmPln06
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label8.Location = New System.Drawing.Point(1677, 25)
+        Me.Label8.Location = New System.Drawing.Point(1300, 25)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(139, 13)
         Me.Label8.TabIndex = 3
@@ -722,7 +722,7 @@ Partial Class FrmPln06
         Me.btnDivProd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.btnDivProd.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnDivProd.Image = CType(resources.GetObject("btnDivProd.Image"), System.Drawing.Image)
-        Me.btnDivProd.Location = New System.Drawing.Point(1854, 17)
+        Me.btnDivProd.Location = New System.Drawing.Point(1450, 17)
         Me.btnDivProd.Name = "btnDivProd"
         Me.btnDivProd.Size = New System.Drawing.Size(75, 25)
         Me.btnDivProd.TabIndex = 23
@@ -732,7 +732,7 @@ Partial Class FrmPln06
         '
         Me.Label65.AutoSize = True
         Me.Label65.ForeColor = System.Drawing.Color.Red
-        Me.Label65.Location = New System.Drawing.Point(2051, 51)
+        Me.Label65.Location = New System.Drawing.Point(1520, 45)
         Me.Label65.Name = "Label65"
         Me.Label65.Size = New System.Drawing.Size(154, 13)
         Me.Label65.TabIndex = 57
@@ -765,7 +765,7 @@ Partial Class FrmPln06
         Me.Panel8.BackgroundImage = CType(resources.GetObject("Panel8.BackgroundImage"), System.Drawing.Image)
         Me.Panel8.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Panel8.Controls.Add(Me.Label9)
-        Me.Panel8.Location = New System.Drawing.Point(979, 17)
+        Me.Panel8.Location = New System.Drawing.Point(600, 17)
         Me.Panel8.Name = "Panel8"
         Me.Panel8.Size = New System.Drawing.Size(467, 33)
         Me.Panel8.TabIndex = 6
@@ -820,7 +820,7 @@ Partial Class FrmPln06
         Me.DgvPedidos.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
         Me.DgvPedidos.RowHeadersVisible = False
         Me.DgvPedidos.RowHeadersWidth = 51
-        Me.DgvPedidos.Size = New System.Drawing.Size(2190, 691)
+        Me.DgvPedidos.Size = New System.Drawing.Size(1680, 570)
         Me.DgvPedidos.TabIndex = 6
         '
         'Ccodigo
@@ -892,7 +892,7 @@ Partial Class FrmPln06
         Me.pnlTotales.Controls.Add(Me.Panel36)
         Me.pnlTotales.Controls.Add(Me.txtTotalProd)
         Me.pnlTotales.Controls.Add(Me.Label60)
-        Me.pnlTotales.Location = New System.Drawing.Point(1102, 1069)
+        Me.pnlTotales.Location = New System.Drawing.Point(830, 930)
         Me.pnlTotales.Name = "pnlTotales"
         Me.pnlTotales.Size = New System.Drawing.Size(851, 49)
         Me.pnlTotales.TabIndex = 13
@@ -1011,7 +1011,7 @@ Partial Class FrmPln06
         Me.pnlDivCap.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.pnlDivCap.Controls.Add(Me.Panel21)
         Me.pnlDivCap.Controls.Add(Me.GroupBox5)
-        Me.pnlDivCap.Location = New System.Drawing.Point(1760, 15)
+        Me.pnlDivCap.Location = New System.Drawing.Point(260, 300)
         Me.pnlDivCap.Name = "pnlDivCap"
         Me.pnlDivCap.Size = New System.Drawing.Size(1165, 262)
         Me.pnlDivCap.TabIndex = 23
@@ -1263,7 +1263,7 @@ Partial Class FrmPln06
         Me.pnlFormulas.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.pnlFormulas.Controls.Add(Me.Panel2)
         Me.pnlFormulas.Controls.Add(Me.GroupBox1)
-        Me.pnlFormulas.Location = New System.Drawing.Point(1150, 301)
+        Me.pnlFormulas.Location = New System.Drawing.Point(1100, 301)
         Me.pnlFormulas.Name = "pnlFormulas"
         Me.pnlFormulas.Size = New System.Drawing.Size(589, 587)
         Me.pnlFormulas.TabIndex = 14
@@ -1421,7 +1421,7 @@ Partial Class FrmPln06
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(3462, 1365)
+        Me.ClientSize = New System.Drawing.Size(1710, 990)
         Me.Controls.Add(Me.pnlFormulas)
         Me.Controls.Add(Me.pnlDivCap)
         Me.Controls.Add(Me.pnlTotales)

@@ -176,7 +176,7 @@ Public Class PlaneacionTests
         BorraOrden(9104)
     End Sub
 
-    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1,
+    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1 (búsquedas F3),
     ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar.
     <Fact>
     Public Sub OrdenDeProduccionManualDivididaSeGuarda()
@@ -199,11 +199,17 @@ Public Class PlaneacionTests
             CType(Campo(frm, "TxtCodigo"), TextBox).Text = "C001"
             ' transacciomovi.fechaprod va como dd/MM/yyyy y el sustituto lee MDY: un día <= 12 pasa.
             CType(Campo(frm, "dtpFechaPed"), DateTimePicker).Value = New Date(2030, 1, 2)
+            Assert.True(CType(Campo(frm, "btnDivProd"), Button).Enabled)
             Dim grid As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
-            grid.CurrentCell = grid(0, 0)
-            grid(0, 0).Value = "PT001"
-            Llama(frm, "obtenerPrd")
-            grid(2, 0).Value = "1"
+            ' el producto y el almacén de la partida se eligen en la búsqueda F3 de su celda
+            For Each celda In {Tuple.Create(0, "PT001"), Tuple.Create(2, "1")}
+                grid.CurrentCell = grid(celda.Item1, 0)
+                Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(celda.Item1, 0))
+                Using b As Timer = EligeEnBusqueda(celda.Item2, avisos)
+                    Llama(frm, "desplegarVentana", "")
+                End Using
+                Assert.Equal(celda.Item2, CStr(grid(celda.Item1, 0).Value))
+            Next
             Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(3, 0))
             grid(3, 0).Value = "10.00"
             Llama(frm, "DgvPedidos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))

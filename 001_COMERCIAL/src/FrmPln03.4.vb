@@ -5,20 +5,20 @@ Partial Public Class FrmPln03
         Dim fila As Integer
         Dim columna As Integer
 
-        fila = 3
+        fila = 1
 
-        columna = -1
+        columna = 0
 
         For I As Integer = 0 To DgvMapa.RowCount - 2
 
             ' Rows are compared by trimmed machine and mold; the last grid row is never checked.
-            If Trim(DgvMapa.Rows(I).Cells(0).Value) = Trim(maquina) And Trim(DgvMapa.Rows(I).Cells(1).Value) = Trim(molde) Then
-                ' The result is the row index plus 3, so a match in row 0 returns 3; no match
-                ' returns -1.
+            If Trim(DgvMapa.Rows(I).Cells(1).Value) = Trim(maquina) And Trim(DgvMapa.Rows(I).Cells(2).Value) = Trim(molde) Then
+                ' The result is the row index plus 1, so a match in row 0 returns 1; no match
+                ' returns 0.
                 columna = fila
                 Exit For
             Else
-                columna = -1
+                columna = 0
                 fila = fila + 1
             End If
         Next
@@ -40,15 +40,15 @@ Partial Public Class FrmPln03
 
             ' With an empty shift list, turno keeps its previous value.
             If CmbTurno.Items.Count > 0 Then
-                turno = ICLSdevuelveDts.DevuelveValor("Turnodiari", "tblturnos", "WHERE idturno=" & CmbTurno.SelectedValue, "S")
+                turno = Val(ICLSdevuelveDts.DevuelveValor("Turnodiari", "tblturnos", "WHERE idturno=" & CmbTurno.SelectedValue, "S"))
             End If
 
         Else
             turno = 22
         End If
 
-        ' The shift gives ten slots per unit plus two, e.g. turno 22 makes 222 columns.
-        Dim numero As Integer = 10 * turno + 2
+        ' Three weeks of turno slots plus the order, machine and mould columns, e.g. turno 3 makes 66 columns.
+        Dim numero As Integer = 21 * turno + 3
         Dim Column As New DataGridViewTextBoxColumn
         Dim prodtime As Integer = 0
 

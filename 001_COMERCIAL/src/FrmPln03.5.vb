@@ -16,7 +16,7 @@ Partial Public Class FrmPln03
                         Dim sCl As String = Trim(DgvMapa.CurrentCell.Value)
                         ' Each matching row overwrites titulo and sText, so when several rows
                         ' share a key only the last one is shown.
-                        For Each row In dtPlanea.AsEnumerable.Where(Function(r) r.Field(Of String)("Calerta").ToString = sCl)
+                        For Each row In dtPlanea.AsEnumerable.Where(Function(r) r.Field(Of String)("OP").ToString = sCl)
                             titulo = "Orden P: " & Trim(row("orden").ToString) & Trim(row("Folio").ToString) & "->" & row("tipodoc").ToString.Trim & IIf(row("seriedoc").ToString.Trim = "", "", "_" + row("seriedoc")) & "   Serie: " & Trim(row("Serie"))
                             sText = "Clave:    " & Trim(row("Ccodigop01").ToString) & vbCr &
                              "Producto: " & Trim(row("Cnombrep01").ToString) & vbCr &
@@ -28,7 +28,7 @@ Partial Public Class FrmPln03
                              "Final:    " & Trim(Mid(row("Ffinal").ToString, 7, 3)) & "      Ciclos de Producción:  " & row("Tfinal").ToString & vbCr
 
                             'INICIO DE CODIGO PARA MOSTRAR LOS TIEMPOS MUERTOS
-                            Dim s As String = Mid(sCl, sCl.IndexOf("-") + 8)
+                            Dim s As String = Mid(sCl, sCl.IndexOf("-") + 2)
                             Dim sMuerto As String = Nothing
                             Dim dtMuertos As DataTable = ICLSdevuelveDts.DevuelveDTS("fecha,horas,Descrip", "tiempome INNER JOIN tblconceptostk ON tiempome.identtc=tblconceptostk.ident",
                                                                    "WHERE identpp=" & s & " AND ctipodoc=70 AND clave='PNOP'", 0).Tables(0)
@@ -109,7 +109,7 @@ Partial Public Class FrmPln03
 
                         Dim dtMuertos As DataTable
 
-                        For Each row In dtPlanea.AsEnumerable.Where(Function(r) r.Field(Of String)("Calerta").ToString = s)
+                        For Each row In dtPlanea.AsEnumerable.Where(Function(r) r.Field(Of String)("OP").ToString = s)
                             titulo = "Orden P: " & Trim(row("orden").ToString) & Trim(row("Folio").ToString) & IIf(row("seriedoc").ToString.Trim = "", "", "_" + row("seriedoc")) & "   Serie: " & Trim(row("Serie"))
                             sText = "Clave:    " & Trim(row("Ccodigop01").ToString) & vbCr &
                              "Producto: " & Trim(row("Cnombrep01").ToString) & vbCr &

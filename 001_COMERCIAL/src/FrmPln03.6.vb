@@ -246,11 +246,19 @@ Partial Public Class FrmPln03
         Dim turno As String = ICLSdevuelveDts.DevuelveValor("turnodiari", "tblturnos", "where nombregrup='" & Me.CmbTurno.Text.Trim.Replace("'", "''") & "'", "S").Trim
         Dim diacomplet As String = ICLSdevuelveDts.DevuelveValor("diacomplet", "tblturnos", "where nombregrup='" & Me.CmbTurno.Text.Trim.Replace("'", "''") & "'", "S").Trim
 
+        Dim ciclo As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT idturno, diaadi, turnoadi FROM tblturnos WHERE nombregrup=@p0", Me.CmbTurno.Text.Trim)
+        Dim turnosAdicionales As Integer = If(Val(ciclo(0)("diaadi").ToString) > 0, CInt(Val(ciclo(0)("turnoadi").ToString)), 0)
+        Dim diasSemana As Integer = Val(diacomplet) + If(turnosAdicionales = Val(turno), 1, 0)
+        Dim horas As Double = Val(ClsFuncionesTK.ConsultaParametros("SELECT durhoras FROM planea_produccion WHERE ident=@p0", CInt(Ident))(0)(0).ToString)
+        ' The order grows or shrinks by one shift and its end is recomputed from its start, as FrmPln02 does.
         If sOperacion = "Agregar" Then
-
+            horas = horas + 24 / Val(turno)
         Else
-
+            horas = horas - 24 / Val(turno)
         End If
+        Dim infoTiempos As String() = IClsFuncionesTK.Verifica_Tiempos(CDate(dtCost(0)("finicial")), CInt(dtCost(0)("tinicial")), diasSemana, Val(turno), turnosAdicionales,
+                                                                       Val(dtCost(0)("pxhora").ToString), False, CInt(ciclo(0)("idturno")), dtCost(0)("maquina").ToString.Trim, horas).Split(Chr(13))
+        ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET ffinal=@p0, tfinal=@p1, durhoras=@p2 WHERE ident=@p3", infoTiempos(3), CInt(infoTiempos(4)), horas, CInt(Ident))
         ' The tables are reloaded and the map redrawn only while the folio range is valid.
         If incidencia = 0 Then
             Call LlenarTablas()

@@ -29,8 +29,8 @@ Partial Public Class FrmPln03
             _estado = 0
             bLabora_Do = False
             bLabora_Sa = False
-            Dim _FolioPlaneacionini As Integer = txtFolioIniId.Text.Trim
-            Dim _FolioPlaneacionFin As Integer = txtFolioFinId.Text.Trim
+            Dim _FolioPlaneacionini As Integer = Val(txtFolioIniId.Text.Trim)
+            Dim _FolioPlaneacionFin As Integer = Val(txtFolioFinId.Text.Trim)
 
             lOrdProd.Clear()
             If _Proceso <> "TODOS" Then

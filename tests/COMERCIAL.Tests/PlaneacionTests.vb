@@ -442,4 +442,52 @@ Public Class PlaneacionTests
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9660, 9661)")
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9660")
     End Sub
+
+    ' Trabajo: pizarrón electrónico (FrmPln03) con el ciclo "P9700" (lunes a viernes, 3 turnos) y la
+    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga, y Agregar y
+    ' Quitar alargan y acortan la orden un turno (su fin se recalcula desde su inicio).
+    <Fact>
+    Public Sub PizarronAlargaYAcortaLaOrdenUnTurno()
+        AbreEmpresaDemo()
+        BorraPizarron()
+        Sql("INSERT INTO tblturnos (nombregrup, diacomplet, turnodiari, horaini, diaadi, turnoadi) VALUES ('P9700', 5, 3, '06:00', 0, 0)")
+        Dim idturno As Integer = CInt(Sql("SELECT idturno FROM tblturnos WHERE nombregrup='P9700'")(0)(0))
+        Sql("INSERT INTO maquinas (clave, nombre, estado) VALUES ('MQ97', 'INYECTORA 97', 1)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, codigo_m, integrador, estado) VALUES (9700, 'MD97', 'MOLDE 97', 'MD97', 0, 1)")
+        Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq, l_ensamble, activa, ftrabajo) VALUES (1, 9700, 'MQ97', 0, 1, 1)")
+        Sql("INSERT INTO procesos (clave, nombre) VALUES ('PR97', 'INYECCION')")
+        Sql("INSERT INTO transacciodocto (concep, folio, fecha, sistemorig) VALUES ('OP', 9700, '07/01/2030', 'LORLEREL')")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, proceso, maquina, molde, finicial, tinicial, ffinal, tfinal, turno_ex, bnolaboral, producir, pxhora, durhoras, cancel_vir, bcierrecos, ent_prod) " &
+            "VALUES ('0', 'PT001', 1, 1, 9700, '', 'OP', '', 'S1', 'PR97', 'MQ97', 'MD97', '07/01/2030', 1, '08/01/2030', 3, 0, 0, 100, 10, 48, 0, 0, 0)")
+        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")(0)(0))
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmPln03
+            frm.Show()
+            Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker)
+            Dim mapa As DataGridView = CType(Campo(frm, "DgvMapa"), DataGridView)
+            Espera(Function() Not bw.IsBusy AndAlso mapa.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(1).Value) = "MQ97"))
+            Assert.Empty(avisos)
+            CType(Campo(frm, "CmbTurno"), ComboBox).SelectedValue = idturno
+            Dim fin = Function() Sql("SELECT ffinal, tfinal FROM planea_produccion WHERE ident=@p0", ident).Rows(0)
+            frm.GetType().GetField("sOrden", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, "9700-" & ident)
+            Llama(frm, "mnuNuevo_Click", frm, EventArgs.Empty)
+            Assert.Equal({"09/01/2030", "1"}, {CStr(fin()(0)), CDec(fin()(1)).ToString("0")})
+            Llama(frm, "mnuEliminar_Click", frm, EventArgs.Empty)
+            Assert.Equal({"08/01/2030", "3"}, {CStr(fin()(0)), CDec(fin()(1)).ToString("0")})
+            Assert.Empty(avisos)
+        End Using
+                    End Sub)
+        BorraPizarron()
+    End Sub
+
+    Private Shared Sub BorraPizarron()
+        Sql("DELETE FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")
+        Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio=9700")
+        Sql("DELETE FROM tblturnos WHERE nombregrup='P9700'")
+        Sql("DELETE FROM maquinas WHERE clave='MQ97'")
+        Sql("DELETE FROM moldes WHERE id_molde=9700")
+        Sql("DELETE FROM moldes_maquina WHERE cve_molde=9700")
+        Sql("DELETE FROM procesos WHERE clave='PR97'")
+    End Sub
 End Class

@@ -36,7 +36,7 @@ Partial Public Class FRMPLN04
         ' Default delivery date is today plus the number of days stored at ident 14; CDbl allows
         ' fractional days.
         Me.dtpFechaEnt.Value = Date.Now.AddDays(CDbl(Me.ICLSdevuelveDTS.DevuelveValor("valor ", "tblconfiguraciontk", "WHERE ctipodoc=101 AND ident=14", "S").Trim))
-        dgvDetallesNP.Columns.Add(New CalendarColumn())
+        dgvDetallesNP.Columns.Add(New CalendarColumn() With {.Name = "Fecha"})
 
         ' ExError must be reset before every background run, because the completion handler treats
         ' an empty ExError as success.
@@ -90,6 +90,8 @@ Partial Public Class FRMPLN04
     ''' end.
     ''' </summary>
     Private Sub BW_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW.RunWorkerCompleted
+        If e.Error IsNot Nothing Then ExError = e.Error.Message
+        If Operacion = e_Add Or Operacion = e_Upd Then Call New ClsFuncionesSDK().terminaSDK()
         Select Case Operacion
             Case e_Nothing
                 Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes)
@@ -250,6 +252,8 @@ Partial Public Class FRMPLN04
                     Operacion = e_Upd
                 End If
                 ExError = ""
+                ' the host's SDK is opened here: the worker thread has no open company of its own
+                Call New ClsFuncionesSDK().iniciaSDK()
                 BW.RunWorkerAsync()
             Else
                 Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Ningún Movimiento puede tener una fecha mayor a la de la fecha de entrega del pedido.", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)

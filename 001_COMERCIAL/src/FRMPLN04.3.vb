@@ -73,9 +73,9 @@ Partial Public Class FRMPLN04
         AgrupaPedidos = 1
         If CodStock <> "NULL" And CodStock <> "" Then
             If isNewPedido Then
-                iCLSDocumento = New CLSDocumento("2", Date.Now, CodStock, "CAJA", "(Ninguno)", "", 1)
+                iCLSDocumento = New CLSDocumento("2", Date.Now, CodStock, 1, "", "", 1)
                 For Each row As DataGridViewRow In dgvDetallesNP.Rows
-                    iCLSDocumento.addDetail(row.Cells("ccodigop01").Value.ToString, "(Ninguno)", 1, CDbl(row.Cells("Cantidad").Value.ToString), row.Cells("Fecha").Value.ToString)
+                    iCLSDocumento.addDetail(row.Cells("Codigo1").Value.ToString, "(Ninguno)", 1, CDbl(row.Cells("Unidades").Value.ToString), row.Cells("Fecha").Value.ToString)
                 Next
                 Dim iMovimientos As List(Of CLSMovimiento) = iCLSDocumento.getMovimientos
                 If iMovimientos.Count > 0 Then

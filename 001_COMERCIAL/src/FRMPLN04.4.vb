@@ -13,11 +13,20 @@ Partial Public Class FRMPLN04
         Dim FechaL As DateTime
         FechaL = DateTime.Now
         For Each pedido In PedidosAgrupados
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
             ICLSManttoTablas.operacion("INSERT INTO TBL00005tk (ociddocum, ocidmovim,dciddocum, dcidmovim, fecha, usuario)  VALUES(" + pedido.idDocumentoOrigen + "," + pedido.idMovimientoOrigen + "," + pedido.IdDocumentoDestino + "," + pedido.idMovimientoDestino + ", DATE(" & FechaL.Year & "," & FechaL.Month & ", " & FechaL.Day & ")," & usuario & ")")
+            Else
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO TBL00005tk (ociddocum, ocidmovim, dciddocum, dcidmovim, fecha, usuario) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)",
+                                                  Val(pedido.idDocumentoOrigen), Val(pedido.idMovimientoOrigen), Val(pedido.IdDocumentoDestino), Val(pedido.idMovimientoDestino), FechaL.Date, Val(usuario))
+            End If
 
         Next
 
+        If OdbConnection.sTipoSistema = "AdminPAQ" Then
         ICLSManttoTablas.operacion("INSERT INTO SEGUIMIENTO VALUES(" + Folio + ",20,'Planeacion',.F.,.F.,0, DATETIME(" & FechaL.Year & "," & FechaL.Month & "," & FechaL.Day & "," & FechaL.Hour & "," & FechaL.Minute & "," & FechaL.Second & "))")
+        Else
+            ClsFuncionesTK.ConsultaParametros("INSERT INTO seguimiento (cfolio, estado, depto, etiquetas, agrupa_lot, observacio, fecha) VALUES (@p0, 20, 'Planeacion', 0, 0, 0, @p1)", Val(Folio), FechaL)
+        End If
     End Sub
 
     Private Function EliminaAgrupacion(ByVal Folio As String, ByVal idDocumento As String) As Boolean
@@ -38,7 +47,7 @@ Partial Public Class FRMPLN04
         Dim UltimoCodigo As String = ""
         Dim rows() As DataRow = Nothing
         Dim IdDocumentoD As Integer = 0
-        Dim idMovimientoD As Integer = 9999
+        Dim idMovimientoD As Integer = 0
         Dim dttTemporal As System.Data.DataTable = dttDatos.Clone
         If isNewPedido Then
             rows = dttDatos.Select("FOLIO IN(" + getStringFolios() + ")")
@@ -110,7 +119,7 @@ Partial Public Class FRMPLN04
         Dim UltimoCodigo As String = ""
         Dim rows() As DataRow = Nothing
         Dim IdDocumentoD As Integer = 0
-        Dim idMovimientoD As Integer = 9999
+        Dim idMovimientoD As Integer = 0
         Dim dttTemporal As System.Data.DataTable = dttDatos.Clone
         If isNewPedido Then
             rows = dttDatos.Select("FOLIO IN(" + getStringFolios() + ")")

@@ -215,7 +215,7 @@ Partial Class FRMPLN04
         Me.dgvPedidos.Name = "dgvPedidos"
         Me.dgvPedidos.RowHeadersVisible = False
         Me.dgvPedidos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvPedidos.Size = New System.Drawing.Size(117, 241)
+        Me.dgvPedidos.Size = New System.Drawing.Size(335, 241)
         Me.dgvPedidos.TabIndex = 270
         Me.dgvPedidos.VirtualMode = True
         '

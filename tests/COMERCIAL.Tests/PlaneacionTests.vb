@@ -324,7 +324,7 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: pedidos agrupados (FRMPLN04), camino SQL: Nuevo, marcar los pedidos 9630 (3 piezas de
-    ' PT001) y 9631 (4), Agrupar: una partida de 7 con los dos clientes.
+    ' PT001) y 9631 (4), Agrupar: una partida de 7 con los dos clientes; Guardar crea el pedido agrupado.
     <Fact>
     Public Sub PedidosAgrupadosJuntaLosPedidosDelMismoProducto()
         AbreEmpresaDemo()
@@ -336,6 +336,11 @@ Public Class PlaneacionTests
                 configuracion.Add(ident)
             End If
         Next
+        ' el cliente stock (C001) al que va el pedido agrupado
+        Dim clienteStock As Object = Sql("SELECT valor FROM tblconfiguraciontk WHERE ident=25 AND ctipodoc=101")(0)(0)
+        Sql("UPDATE tblconfiguraciontk SET valor=1 WHERE ident=25 AND ctipodoc=101")
+        ' el almacén "(Ninguno)" de las partidas del pedido agrupado, como lo trae el sistema anfitrión
+        Sql("INSERT INTO admAlmacenes (CIDALMACEN, CCODIGOALMACEN, CNOMBREALMACEN) VALUES (9632, '(Ninguno)', '(Ninguno)')")
         For Each folio As Integer In {9630, 9631}
             Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
             Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, folio - 9627)
@@ -361,8 +366,26 @@ Public Class PlaneacionTests
             Assert.Equal("PT001", agrupado.Rows(0).Cells(2).Value)
             Assert.Equal("7", agrupado.Rows(0).Cells(4).Value.ToString)
             Assert.Equal("CLIENTE 9630(3) / CLIENTE 9631(4)", agrupado.Rows(0).Cells(5).Value)
-            ' Pendiente: Guardar (tsbAceptar) no llega al SDK: FRMPLN04.3 pasa "CAJA" como moneda (Integer) a CLSDocumento.
+            ' Guardar: el pedido agrupado va al sistema anfitrión por su SDK y la agrupación a TBL00005tk y seguimiento.
+            Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+            Espera(Function() Not bw.IsBusy AndAlso CType(Campo(frm, "tsbAceptar"), ToolStripButton).Enabled)
+            Pausa(0.5)
+            Assert.Empty(avisos)
+            Assert.Equal("El nuevo pedido se creó correctamente", CType(Campo(frm, "lblMensajes"), Label).Text)
         End Using
+        Dim agrupacion As DataTable = Sql("SELECT ociddocum, dciddocum, dcidmovim FROM TBL00005tk WHERE ociddocum IN (9630, 9631) ORDER BY ociddocum")
+        Assert.Equal(2, agrupacion.Rows.Count)
+        Dim destino As Object = agrupacion.Rows(0)(1)
+        Assert.Equal(destino, agrupacion.Rows(1)(1))
+        Assert.Equal(agrupacion.Rows(0)(2), agrupacion.Rows(1)(2))
+        Dim movimiento As DataRow = Sql("SELECT CIDPRODUCTO, CUNIDADES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", agrupacion.Rows(0)(2)).Rows(0)
+        Assert.Equal({1D, 7D}, {CDec(movimiento(0)), CDec(movimiento(1))})
+        Dim folioAgrupado As Object = Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", destino)(0)(0)
+        Assert.Equal(1, Sql("SELECT cfolio FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado).Rows.Count)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", destino)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", destino)
+        Sql("UPDATE tblconfiguraciontk SET valor=@p0 WHERE ident=25 AND ctipodoc=101", clienteStock)
         For Each ident As Integer In configuracion
             Sql("DELETE FROM tblconfiguraciontk WHERE ident=@p0 AND ctipodoc=101", ident)
         Next
@@ -370,6 +393,8 @@ Public Class PlaneacionTests
     End Sub
 
     Private Shared Sub BorraPedidosAgrupados()
+        Sql("DELETE FROM admAlmacenes WHERE CIDALMACEN=9632")
+        Sql("DELETE FROM TBL00005tk WHERE ociddocum IN (9630, 9631)")
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9630, 9631)")
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9630, 9631)")
         Sql("DELETE FROM seguimiento WHERE cfolio IN (9630, 9631)")

@@ -156,6 +156,8 @@ Partial Public Class FRMPLN04
         getFolios()
     End Sub
     Private Sub dgvPedidos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPedidos.CellContentClick
+        ' The box just clicked is committed first, so the folio list below counts it.
+        dgvPedidos.CommitEdit(DataGridViewDataErrorContexts.Commit)
         ' Only clicks in column index 5 toggle a row, so that index must stay aligned with the
         ' grid's column order.
         If e.ColumnIndex = 5 Then

@@ -754,7 +754,6 @@ Partial Class FRMPLN04
         Me.Controls.Add(Me.Panel11)
         Me.Controls.Add(Me.Panel10)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel6)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.dgvDetallesNP)
@@ -762,6 +761,7 @@ Partial Class FRMPLN04
         Me.Controls.Add(Me.dgvPedidos)
         Me.Controls.Add(Me.pnlMsg)
         Me.Controls.Add(Me.tstMenu)
+        Me.Controls.Add(Me.Panel2)
         Me.Name = "FRMPLN04"
         Me.Text = "Agrupar_pedidos"
         Me.tstMenu.ResumeLayout(False)

@@ -75,8 +75,8 @@ Partial Public Class FrmPln03
             Dim _COlIniFijo As Integer = 0
             Dim _DiaIniFijo As Integer = 7
 
-            Dim _DiaCOmpleto As String = ICLSdevuelveDts.DevuelveValor("diacomplet", "tblturnos", "WHERE nombregrup='" & CmbTurno.Text.Trim & "'", "S").Trim
-            Dim _DiaAdicional As String = ICLSdevuelveDts.DevuelveValor("diaadi", "tblturnos", "WHERE nombregrup='" & CmbTurno.Text & "'", "S").Trim
+            Dim _DiaCOmpleto As Integer = Val(ICLSdevuelveDts.DevuelveValor("diacomplet", "tblturnos", "WHERE nombregrup='" & CmbTurno.Text.Trim & "'", "S").Trim)
+            Dim _DiaAdicional As Integer = Val(ICLSdevuelveDts.DevuelveValor("diaadi", "tblturnos", "WHERE nombregrup='" & CmbTurno.Text & "'", "S").Trim)
             If _DiaCOmpleto = 5 And _DiaAdicional = 1 Then
                 bLabora_Sa = True
             ElseIf _DiaCOmpleto = 7 Then

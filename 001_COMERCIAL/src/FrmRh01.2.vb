@@ -13,7 +13,7 @@ Partial Class FrmRh01
     Private Const CNT_CINCO_Y_MEDIO As Double = 5.5
     ' Estado de la búsqueda F3 (BbanderaF3).
     Private Const BANDERA_DOWN As Byte = 0
-    Private Const BANDERA_UP As Byte = 1
+    Private Const BANDERA_UP As Byte = 0
     Private Const BANDERA_FINGRID As Byte = 2
     ' Celda del grid que recibe el foco.
     Private Enum CLSFocoGrid As Short

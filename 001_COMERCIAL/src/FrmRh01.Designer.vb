@@ -121,7 +121,7 @@ Partial Class FrmRh01
 		'
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = System.Drawing.Color.Transparent
-		Me.Label1.Location = New System.Drawing.Point(188, 99)
+		Me.Label1.Location = New System.Drawing.Point(188, 127)
 		Me.Label1.Name = "Label1"
 		Me.Label1.Size = New System.Drawing.Size(76, 13)
 		Me.Label1.TabIndex = 19
@@ -141,7 +141,7 @@ Partial Class FrmRh01
 		'
 		Me.dtpDiaNoLaboral.CustomFormat = "dd/MM/yyyy"
 		Me.dtpDiaNoLaboral.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-		Me.dtpDiaNoLaboral.Location = New System.Drawing.Point(314, 92)
+		Me.dtpDiaNoLaboral.Location = New System.Drawing.Point(0, 0)
 		Me.dtpDiaNoLaboral.Name = "dtpDiaNoLaboral"
 		Me.dtpDiaNoLaboral.Size = New System.Drawing.Size(104, 20)
 		Me.dtpDiaNoLaboral.TabIndex = 21
@@ -183,13 +183,13 @@ Partial Class FrmRh01
 		Me.pnlMaquinas.BackColor = System.Drawing.SystemColors.Control
 		Me.pnlMaquinas.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.pnlMaquinas.Controls.Add(Me.cmdF3)
+		Me.pnlMaquinas.Controls.Add(Me.txtNombreM)
 		Me.pnlMaquinas.Controls.Add(Me.Panel13)
 		Me.pnlMaquinas.Controls.Add(Me.Label2)
-		Me.pnlMaquinas.Controls.Add(Me.txtNombreM)
 		Me.pnlMaquinas.Controls.Add(Me.cmbTurnos)
+		Me.pnlMaquinas.Controls.Add(Me.txtCodigoM)
 		Me.pnlMaquinas.Controls.Add(Me.Panel14)
 		Me.pnlMaquinas.Controls.Add(Me.Label7)
-		Me.pnlMaquinas.Controls.Add(Me.txtCodigoM)
 		Me.pnlMaquinas.Controls.Add(Me.Label8)
 		Me.pnlMaquinas.Location = New System.Drawing.Point(2, 87)
 		Me.pnlMaquinas.Name = "pnlMaquinas"
@@ -200,7 +200,7 @@ Partial Class FrmRh01
 		'
 		Me.cmdF3.Image = My.Resources.Resources.magnifier_zoom_actual_equal
 		Me.cmdF3.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-		Me.cmdF3.Location = New System.Drawing.Point(1097, 3)
+		Me.cmdF3.Location = New System.Drawing.Point(255, 3)
 		Me.cmdF3.Name = "cmdF3"
 		Me.cmdF3.Size = New System.Drawing.Size(59, 29)
 		Me.cmdF3.TabIndex = 55
@@ -232,7 +232,7 @@ Partial Class FrmRh01
 		Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.Panel14.Location = New System.Drawing.Point(177, 4)
 		Me.Panel14.Name = "Panel14"
-		Me.Panel14.Size = New System.Drawing.Size(583, 21)
+		Me.Panel14.Size = New System.Drawing.Size(73, 21)
 		Me.Panel14.TabIndex = 52
 		'
 		'Label7
@@ -592,7 +592,7 @@ Partial Class FrmRh01
 		Me.Panel5.BackColor = System.Drawing.SystemColors.Control
 		Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.Panel5.Controls.Add(Me.dtpDiaNoLaboral)
-		Me.Panel5.Location = New System.Drawing.Point(313, 91)
+		Me.Panel5.Location = New System.Drawing.Point(313, 119)
 		Me.Panel5.Name = "Panel5"
 		Me.Panel5.Size = New System.Drawing.Size(106, 22)
 		Me.Panel5.TabIndex = 60

@@ -311,6 +311,33 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' FrmRh01: una clave de máquina escrita (no la F3) se busca al dejar la caja: trae nombre y ciclos.
+    <Fact>
+    Public Sub ClaveDeMaquinaEscritaEnFrmRh01TraeNombreYCiclos()
+        AbreEmpresaDemo()
+        SiembraMaquinas()
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmRh01
+        Try
+            EnCulturaMx(Sub()
+                frm.Show()
+                EsperaCarga(frm)
+                Llama(frm, "txtCodigoM_KeyDown", frm, New KeyEventArgs(Keys.M))
+                CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
+                Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
+                Assert.Equal("PRENSA 9901", CType(Campo(frm, "txtNombreM"), TextBox).Text)
+                Assert.Equal(2, CType(Campo(frm, "cmbTurnos"), ComboBox).Items.Count)
+                Assert.Empty(avisos)
+            End Sub)
+        Finally
+            t.Stop()
+            CType(Campo(frm, "txtCodigoM"), TextBox).Text = ""
+            frm.Hide()
+            BorraMaquinas()
+        End Try
+    End Sub
+
     ' Días no laborales (FrmRh01): Nuevo, máquina, ciclo y fecha, Guardar; luego Eliminar ese renglón.
     <Fact>
     Public Sub DiaNoLaboralDeFrmRh01SeGuardaYSeElimina()

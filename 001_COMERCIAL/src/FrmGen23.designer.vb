@@ -176,7 +176,6 @@ Partial Class FrmGen23
         Me.tstMenu.BackColor = System.Drawing.Color.Transparent
         Me.tstMenu.BackgroundImage = Global.COMERCIAL.My.Resources.Resources.BarraM
         Me.tstMenu.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.tstMenu.Dock = System.Windows.Forms.DockStyle.Left
         Me.tstMenu.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
         Me.tstMenu.ImageScalingSize = New System.Drawing.Size(20, 20)
         Me.tstMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tstConsulta, Me.ToolStripSeparator1, Me.tstSalir1})

@@ -409,6 +409,35 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' Validación de movimientos (FrmUti01, por orden): sobre el rango 9701..9702, las etapas MA-3 de
+    ' órdenes sin entradas de producción se borran; la orden fuera del rango (9703) queda.
+    <Fact>
+    Public Sub ValidacionDeMovimientosDeFrmUti01RecorreElRangoDeOrdenes()
+        AbreEmpresaDemo()
+        Dim borra = Sub() Sql("DELETE FROM planea_produccion WHERE orden IN (9701, 9702, 9703)")
+        borra()
+        For Each orden In {9701, 9702, 9703}
+            Sql("INSERT INTO planea_produccion(padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, bcierrecos, bactiva, ent_prod, salida_act, proceso, cantidad_u) " &
+                "VALUES ('0', @p0, 1, 1, @p1, '', 'OP', '', 0, 0, 0, 0, '', 1), (@p0, @p2, 1, 3, @p1, '', 'OP', '', 0, 0, 0, 0, 'MA-3', 1)", "C" & orden, orden, "M" & orden)
+        Next
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmUti01
+        Try
+            frm.Show()
+            CType(Campo(frm, "txtOrdInicio"), TextBox).Text = "9701->OP"
+            CType(Campo(frm, "txtOrdFin"), TextBox).Text = "9702->OP"
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Pausa(0.5)
+            Assert.Equal({"9703"}, Sql("SELECT orden FROM planea_produccion WHERE proceso = 'MA-3' AND orden IN (9701, 9702, 9703)").Rows.Cast(Of DataRow).Select(Function(r) CStr(CInt(r(0)))).ToArray())
+            Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos.ToArray())
+        Finally
+            t.Stop()
+            frm.Hide()
+            borra()
+        End Try
+    End Sub
+
     ' Ventanas de ayuda: Acerca de (FrmGen12, FrmGen16, FrmGen17) y Novedades (FrmGen30, que lee version.txt
     ' junto al programa).
     <Fact>

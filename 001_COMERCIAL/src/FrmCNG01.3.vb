@@ -36,7 +36,7 @@ Partial Public Class FrmCng01
         dtt = dttMensajesEdoPedidos.Copy
         Me.dgvMensajes.DataSource = dtt
 
-        If Me.TabControl1.RowCount > 0 Then
+        If Me.TabControl1.RowCount > 1 Then
             Me.dgvMensajes.Columns("ident").Visible = False
 
             Me.dgvMensajes.Columns("para_to").Visible = True

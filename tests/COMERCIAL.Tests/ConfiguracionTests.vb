@@ -102,6 +102,27 @@ Public Class ConfiguracionTests
         End Using
     End Sub
 
+    ' FrmCng01 abre con sólo la pestaña de Control de procesos: termina de cargar (datCargados = 1) y
+    ' muestra los usuarios y los procesos, sin tocar las rejillas de la pestaña de correos que quitó.
+    <Fact>
+    Public Sub ControlDeProcesosDeFrmCng01TerminaDeCargar()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmCng01
+        Try
+            frm.Show()
+            Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
+            Assert.Equal(1, CByte(Campo(frm, "datCargados")))
+            Assert.True(frm.dgvAutorUsuarios.RowCount > 0)
+            Assert.Equal("Proceso Terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
+            Assert.Empty(avisos)
+        Finally
+            t.Stop()
+            frm.Hide()
+        End Try
+    End Sub
+
     ' Alta de usuario (FrmGen07: Nuevo, datos, Guardar) en tbl00001tk de CompacWAdmin.
     <Fact>
     Public Sub UsuarioNuevoDeFrmGen07SeGuardaEnTbl00001tk()

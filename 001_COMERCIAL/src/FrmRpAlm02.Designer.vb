@@ -53,7 +53,7 @@ Partial Class FrmRpAlm02
         Me.pnlMsg.Controls.Add(Me.lblver)
         Me.pnlMsg.Location = New System.Drawing.Point(534, 57)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(563, 55)
+        Me.pnlMsg.Size = New System.Drawing.Size(680, 55)
         Me.pnlMsg.TabIndex = 3
         '
         'Label4

@@ -126,7 +126,7 @@ Partial Class FrmVts02
         Me.tstMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tstCerrarPedido, Me.ToolStripSeparator6, Me.tstSalir})
         Me.tstMenu.Location = New System.Drawing.Point(424, 9)
         Me.tstMenu.Name = "tstMenu"
-        Me.tstMenu.Size = New System.Drawing.Size(221, 20)
+        Me.tstMenu.Size = New System.Drawing.Size(221, 45)
         Me.tstMenu.TabIndex = 5
         Me.tstMenu.TabStop = True
         Me.tstMenu.Text = "ToolStrip1"

@@ -111,7 +111,7 @@ Partial Class FrmGen20
         Me.tstMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNuevo, Me.ToolStripSeparator3, Me.tsbEliminar, Me.tsbGuardar, Me.tsbImport, Me.tsbExports, Me.tsbSalir})
         Me.tstMenu.Location = New System.Drawing.Point(0, 0)
         Me.tstMenu.Name = "tstMenu"
-        Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tstMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
         Me.tstMenu.Size = New System.Drawing.Size(156, 30)
         Me.tstMenu.TabIndex = 1
         Me.tstMenu.Text = "ToolStrip1"
@@ -235,11 +235,11 @@ Partial Class FrmGen20
         Me.grbEncabezado.Controls.Add(Me.txtNomActiv)
         Me.grbEncabezado.Controls.Add(Me.MaskedTextBox1)
         Me.grbEncabezado.Controls.Add(Me.Panel8)
+        Me.grbEncabezado.Controls.Add(Me.txtCodActiv)
         Me.grbEncabezado.Controls.Add(Me.Panel5)
         Me.grbEncabezado.Controls.Add(Me.btnConcepto)
         Me.grbEncabezado.Controls.Add(Me.Label6)
         Me.grbEncabezado.Controls.Add(Me.Label2)
-        Me.grbEncabezado.Controls.Add(Me.txtCodActiv)
         Me.grbEncabezado.Location = New System.Drawing.Point(12, 56)
         Me.grbEncabezado.Name = "grbEncabezado"
         Me.grbEncabezado.Size = New System.Drawing.Size(825, 470)

@@ -171,14 +171,14 @@ Public Class AlmacenTests
         Next
         Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P94', 'PROCESO 94', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9440, '1,2', 1005), (9440, '2,1', 1006)")
-        Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (46, 101, 0, 0), (81, 106, 0, 0), (42, 102, 0, 1), (44, 102, 0, 0)")
+        Sql("UPDATE tblconfiguraciontk SET valor=1 WHERE ident=42 AND ctipodoc=102")
     End Sub
 
     Private Shared Sub BorraOrdenAutomatica()
         Sql("DELETE FROM planea_produccion WHERE orden=9440 AND tipodoc='OP'")
         Sql("DELETE FROM procesos WHERE clave='P94'")
         Sql("DELETE FROM tblconceptostk WHERE ident=9440")
-        Sql("DELETE FROM tblconfiguraciontk WHERE (ident=46 AND ctipodoc=101) OR (ident=81 AND ctipodoc=106) OR (ident=42 AND ctipodoc=102) OR (ident=44 AND ctipodoc=102)")
+        Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ident=42 AND ctipodoc=102")
     End Sub
 
 
@@ -210,6 +210,10 @@ Public Class AlmacenTests
                     End Using
                     Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
                     Assert.Equal(1, frm.dgvComponente.RowCount)
+                    ' Checar Exist.: la materia prima de la orden con lo requerido (10).
+                    Llama(frm, "tsbagregar_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvExistencias.RowCount = 2, String.Join(" | ", avisos))
+                    Assert.Equal("MP001|10", frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
                     Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
                     espera()
                 End Using
@@ -217,11 +221,15 @@ Public Class AlmacenTests
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY D.CIDCONCEPTODOCUMENTO DESC", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
                 Assert.Equal({"2|MP001|1|10", "1|PT001|2|5"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                ' actualizaPlaneacion lleva la salida a la materia prima; la entrega, al producto terminado.
+                Dim plan = Sql("SELECT codigo, CAST(salida_act AS int), CAST(ent_prod AS int) FROM planea_produccion WHERE orden=9440 ORDER BY seccion")
+                Assert.Equal({"PT001|0|5", "MP001|10|10"}, plan.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
             End Sub)
         Finally
             COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM acumuladolotestk WHERE Cidprodu01=1 AND lote='2'")
             BorraOrdenAutomatica()
         End Try
     End Sub

@@ -263,6 +263,60 @@ Public Class CostosTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = @p0", 9740)
     End Sub
 
+    ' Estructura del producto 9744 (molde 9744, proceso P9744 con merma 5 %): materia prima 9745
+    ' (comp_mt 3, 0.5 por pieza, costo estándar 4) y empaque 9746 (comp_mt 6, 1 por pieza, 2).
+    Private Shared Sub SiembraEstructura()
+        BorraEstructura()
+        SiembraProducto(9744, "PT9744", "PRODUCTO COSTEADO")
+        SiembraProducto(9745, "MP9745", "RESINA 9745")
+        SiembraProducto(9746, "EM9746", "CAJA 9746")
+        Sql("UPDATE admProductos SET CCOSTOESTANDAR = 4 WHERE CIDPRODUCTO = 9745")
+        Sql("UPDATE admProductos SET CCOSTOESTANDAR = 2 WHERE CIDPRODUCTO = 9746")
+        Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('P9744', 'INYECCION 9744', 0.05)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, n_cav) VALUES (9744, 'M9744', 'MOLDE 9744', 2)")
+        Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq, nivel_maq, ciclo, p_hora) VALUES (9744, 9744, 'MAQ9744', 1, 30, 100)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) VALUES " &
+            "('0', 'E9744', 'PT9744', 9744, 9744, 'INYECCION', 1, 2, 1, '1', 1, 'P9744', 1, 10, 12, 0), " &
+            "('E9744', 'MP9745', 'MP9745', 9745, 0, 'RESINA', 0, 0, 3, '1', 0.5, 'P9744', 1, 0, 0, 0), " &
+            "('E9744', 'EM9746', 'EM9746', 9746, 0, 'CAJA', 0, 0, 6, '1', 1, 'P9744', 1, 0, 0, 0)")
+    End Sub
+
+    Private Shared Sub BorraEstructura()
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9744, 9745, 9746)")
+        Sql("DELETE FROM moldes_maquina WHERE cve_molde = 9744")
+        Sql("DELETE FROM moldes WHERE id_molde = 9744")
+        Sql("DELETE FROM procesos WHERE clave = 'P9744'")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9744, 9745, 9746)")
+    End Sub
+
+    ' Trabajo (Simulador): código tecleado, cantidad 100 por la tecla, Calcular: componentes,
+    ' materia prima y empaque salen de la estructura del producto.
+    <Fact>
+    Public Sub SimuladorCalculaLaEstructuraDelProducto()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
+            frm.Show()
+            frm.tsbNuevo.PerformClick()
+            frm.txtCodigoP.Text = "PT9744"
+            frm.txtCodigoP.Focus()
+            frm.txtCantidad.Focus()
+            For Each c As Char In "100"
+                Llama(frm, "txtCantidad_KeyPress", frm.txtCantidad, New KeyPressEventArgs(c))
+                frm.txtCantidad.AppendText(c)
+            Next
+            frm.TsbCalcular.PerformClick()
+            Assert.Equal("PT9744", frm.txtCodigoP.Text)
+            Assert.Equal("100", frm.txtCantidad.Text)
+            Assert.Equal("PT9744", frm.DgvComponentes.Rows(0).Cells(0).Value)
+            Assert.Equal("MP9745", frm.dgvMateriaPrima.Rows(0).Cells(0).Value)
+            Assert.Equal("EM9746", frm.dgvEmpaque.Rows(0).Cells(0).Value)
+        End Using
+        Assert.Empty(avisos)
+        BorraEstructura()
+    End Sub
+
     ' Folio 9740 de distribución: un servicio (9742) repartido a la orden OP9740 del producto 9740,
     ' cuya entrada (movimiento 9740, documento 9740) costó 1500 capturado.
     Private Shared Sub SiembraDistribucion(estadoContable As Integer)
@@ -416,7 +470,8 @@ Public Class CostosTests
         SiembraProducto(9750, "MP9750", "MATERIA CLASIFICADA")
         Sql("UPDATE admProductos SET CIDVALORCLASIFICACION4 = 9751 WHERE CIDPRODUCTO = 9750")
         Sql("INSERT INTO admClasificacionesValores (CIDVALORCLASIFICACION, CIDCLASIFICACION, CCODIGOVALORCLASIFICACION, CVALORCLASIFICACION) VALUES (9751, 28, 'CL9751', 'CLASIF 9751')")
-        Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, ctipodoc) VALUES (71, 3, 'nivel', 102), (72, 99, 'MP-9751-2_', 102)")
+        Sql("UPDATE tblconfiguraciontk SET valor=3, descrip='nivel' WHERE ident=71 AND ctipodoc=102")
+        Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='MP-9751-2_' WHERE ident=72 AND ctipodoc=102")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CPRECIOCAPTURADO, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (9750, 9750, 34, 9750, 10, 5, 1, 1, @p0), (9751, 9751, 19, 9750, 30, 8, 1, 1, @p1)", New Date(2030, 2, 15), New Date(2030, 3, 10))
         Dim avisos As New List(Of String)
         Dim cultura As Globalization.CultureInfo = Globalization.CultureInfo.DefaultThreadCurrentCulture
@@ -449,7 +504,7 @@ Public Class CostosTests
     Private Shared Sub BorraCostoClasif()
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9750, 9751)")
         Sql("DELETE FROM tblcostoclasif WHERE idproducto = 9750")
-        Sql("DELETE FROM tblconfiguraciontk WHERE ident IN (71, 72) AND ctipodoc = 102")
+        Sql("UPDATE tblconfiguraciontk SET valor=0, descrip='' WHERE ident IN (71, 72) AND ctipodoc = 102")
         Sql("DELETE FROM admClasificacionesValores WHERE CIDVALORCLASIFICACION = 9751")
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9750")
     End Sub

@@ -39,9 +39,11 @@ Partial Public Class FrmVts03
     End Sub
 
     ''' <summary>
-    ''' The workers are disposed together with the form when its handle is destroyed.
+    ''' The workers are disposed together with the form when its handle is destroyed; the grids
+    ''' emptied on the way out load nothing.
     ''' </summary>
     Private Sub FRMVTS03_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+        datCargados = 0
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
         BackgroundWorker3.Dispose()

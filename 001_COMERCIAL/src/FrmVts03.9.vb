@@ -66,7 +66,7 @@ Partial Public Class FrmVts03
                             totalC += _fila.Item("cantidad")
                         Else
                             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "La cantidad parcial no puede ser cero", 11)
-                            ICLSLlenaControl.BloqueaControl(Me, True)
+                            ICLSLlenaControl.BloqueaControl(Me, False)
                             dgvEntregasP.Focus()
                             datCargados = 0
                             Exit Sub
@@ -83,14 +83,14 @@ Partial Public Class FrmVts03
 
                 If totalC < decMin Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El total de unidades parciales no puede ser menor que lo solicitado por el cliente", 9)
-                    ICLSLlenaControl.BloqueaControl(Me, True)
+                    ICLSLlenaControl.BloqueaControl(Me, False)
                     datCargados = 3
                     Exit Sub
                 End If
 
                 If totalC > decMax Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El total de unidades parciales no puede ser mayor que lo solicitado por el cliente más el " & Convert.ToInt32((porcentaje * 100)) & "%", 15)
-                    ICLSLlenaControl.BloqueaControl(Me, True)
+                    ICLSLlenaControl.BloqueaControl(Me, False)
                     datCargados = 4
                     Exit Sub
                 End If
@@ -216,6 +216,7 @@ Partial Public Class FrmVts03
             End If
 
             CargarEntregasP()
+            dgvEntregasP.DataSource = dttDatosEntregasP
             datCargados = 1
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Proceso terminado... Puede continuar", 5)
         Catch ex As Exception

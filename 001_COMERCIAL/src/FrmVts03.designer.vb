@@ -503,7 +503,7 @@ Partial Class FrmVts03
         '
         Me.dtpDFechaEP.CustomFormat = "dd/MM/yyyy"
         Me.dtpDFechaEP.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpDFechaEP.Location = New System.Drawing.Point(685, 31)
+        Me.dtpDFechaEP.Location = New System.Drawing.Point(134, 143)
         Me.dtpDFechaEP.Name = "dtpDFechaEP"
         Me.dtpDFechaEP.Size = New System.Drawing.Size(235, 19)
         Me.dtpDFechaEP.TabIndex = 13
@@ -574,9 +574,9 @@ Partial Class FrmVts03
         Me.txtDCantPar.BackColor = System.Drawing.SystemColors.Control
         Me.txtDCantPar.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDCantPar.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDCantPar.Location = New System.Drawing.Point(137, 222)
+        Me.txtDCantPar.Location = New System.Drawing.Point(255, 216)
         Me.txtDCantPar.Name = "txtDCantPar"
-        Me.txtDCantPar.Size = New System.Drawing.Size(222, 0)
+        Me.txtDCantPar.Size = New System.Drawing.Size(148, 13)
         Me.txtDCantPar.TabIndex = 252
         Me.txtDCantPar.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -891,7 +891,7 @@ Partial Class FrmVts03
         Me.lblEstado.BackColor = System.Drawing.Color.Transparent
         Me.lblEstado.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblEstado.ForeColor = System.Drawing.Color.Red
-        Me.lblEstado.Location = New System.Drawing.Point(6, 11)
+        Me.lblEstado.Location = New System.Drawing.Point(6, 30)
         Me.lblEstado.Name = "lblEstado"
         Me.lblEstado.Size = New System.Drawing.Size(893, 22)
         Me.lblEstado.TabIndex = 21

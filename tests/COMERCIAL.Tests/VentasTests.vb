@@ -338,6 +338,46 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' Una sola entrega de 3 de las 10 piezas: Guardar avisa que el total es menor y deja la forma
+    ' desbloqueada; se agrega otra de 7 y se guardan.
+    <Fact>
+    Public Sub EntregasParcialesSeCorrigenTrasUnTotalMenor()
+        AbreEmpresaDemo()
+        SiembraPedido(9403)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Try
+            EnCulturaMx(Sub()
+                            Dim frm As FrmVts03 = AbreEnvios(9403)
+                            Dim guarda = Sub()
+                                             Llama(frm, "tstGuardarCambiosEP_Click", frm, EventArgs.Empty)
+                                             Espera(Function() Not CType(Campo(frm, "BackgroundWorker5"), ComponentModel.BackgroundWorker).IsBusy)
+                                             Pausa(0.5)
+                                         End Sub
+                            For Each parte In {New With {.cant = "3", .dias = 5}, New With {.cant = "7", .dias = 12}}
+                                CType(Campo(frm, "dtpDFechaEP"), DateTimePicker).Value = Today.AddDays(parte.dias)
+                                CType(Campo(frm, "txtDCantPar"), TextBox).Text = parte.cant
+                                Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
+                                guarda()
+                                If parte.cant = "3" Then
+                                    Assert.Equal("El total de unidades parciales no puede ser menor que lo solicitado por el cliente", CType(Campo(frm, "lblMensajes"), Label).Text)
+                                    Assert.True(CType(Campo(frm, "pnlDPartida"), Panel).Enabled)
+                                End If
+                            Next
+                            ' la rejilla muestra las entregas guardadas, ya con su ident
+                            Dim entregas As DataGridView = CType(Campo(frm, "dgvEntregasP"), DataGridView)
+                            Assert.Equal(2, entregas.RowCount)
+                            Assert.True(entregas.Rows.Cast(Of DataGridViewRow).All(Function(r) Not IsDBNull(r.Cells("ident").Value)))
+                            frm.Close()
+                        End Sub)
+            Assert.Empty(avisos)
+            Assert.Equal(2, Sql("SELECT CANTIDAD FROM log_entregas_parciales WHERE FPEDIDO=@p0", 9403).Rows.Count)
+        Finally
+            t.Stop()
+            BorraPedido(9403)
+        End Try
+    End Sub
+
     ' "Guardar" lleva los cambios del pedido y de su partida al host y, con la clave y dos "Sí", las fechas
     ' nuevas del cliente (fecha_cliente) y de entrega (partida y planeación).
     <Fact>
@@ -363,10 +403,9 @@ Public Class VentasTests
                             Llama(frm, "tstGuardarCambiosP_Click", frm, EventArgs.Empty)
                             Espera(Function() guardado)
                             preguntas = avisos.ToArray()
-                            frm.Close()
-                            ' al cerrarse en reposo (datCargados = 1) la forma vuelve a leer las partidas en BackgroundWorker2,
-                            ' que termina sobre la forma cerrada con un aviso: se espera aquí para que no caiga en otra prueba
-                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
+                            ' Salir cierra la forma sin volver a leer las partidas de la rejilla que se vacía
+                            Llama(frm, "tstSalir_Click", frm, EventArgs.Empty)
+                            Assert.False(CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
                         End Sub)
             Assert.Equal({"¿Desea modificar la fecha del cliente?", "¿Desea modificar la fecha de entrega nueva?"}, preguntas)
             Dim pedido As DataRow = Sql("SELECT CTEXTOEXTRA1, COBSERVACIONES FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9410).Rows(0)

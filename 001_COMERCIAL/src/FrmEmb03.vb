@@ -230,7 +230,7 @@ Public Class FrmEmb03
     End Sub
 
     Private Sub dgvTransportes_SelectionChanged(sender As Object, e As EventArgs) Handles dgvTransportes.SelectionChanged
-        If dgvTransportes.RowCount > 0 Then
+        If dgvTransportes.CurrentRow IsNot Nothing Then
             txtIdTrans.Text = dgvTransportes.Item("unidad", dgvTransportes.CurrentRow.Index).Value.ToString.Trim
             CmbEstadoTrans.Text = dgvTransportes.Item("estado", dgvTransportes.CurrentRow.Index).Value.ToString.Trim
             txtTrans.Text = dgvTransportes.Item("nombre", dgvTransportes.CurrentRow.Index).Value.ToString.Trim
@@ -277,7 +277,7 @@ Public Class FrmEmb03
                 query = ICLSdevuelveDts.DevuelveValor("unidad", "cat_unidades", "where unidad = " & txtIdTrans.Text, "S")
             End If
 
-            If dgvTransportes.Rows.Count > 0 And query <> "" Then
+            If dgvTransportes.CurrentCell IsNot Nothing And query <> "" Then
                 If txtTrans.Text <> dgvTransportes.Item(1, dgvTransportes.CurrentCell.RowIndex).Value _
                 Or txtPlacas.Text <> dgvTransportes.Item(2, dgvTransportes.CurrentCell.RowIndex).Value _
                 Or txtNocircula.Text <> dgvTransportes.Item(3, dgvTransportes.CurrentCell.RowIndex).Value Then

@@ -37,6 +37,41 @@ Public Class ComprasEmbarquesTests
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
     End Sub
 
+    ' Dos unidades guardadas una tras otra quedan en la rejilla, y Salir después de guardar cierra
+    ' sin error.
+    <Fact>
+    Public Sub DosUnidadesGuardadasSeListanYSalirCierra()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM cat_unidades WHERE Unidad IN (@p0,@p1)", 9135, 9136)
+        Dim estado As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=30").Rows.Count = 0
+        If estado Then Sql("INSERT INTO tblconceptostk VALUES (1, 'D', 'Disponible', 'Embarques', 30, 0)")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos)
+                Dim frm As New FrmEmb03
+                frm.Show()
+                For Each unidad As Integer In {9135, 9136}
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "txtIdTrans"), TextBox).Text = unidad.ToString
+                    CType(Campo(frm, "txtTrans"), TextBox).Text = "Unidad " & unidad
+                    CType(Campo(frm, "txtPlacas"), TextBox).Text = "PL-" & unidad
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                Next
+                Dim rejilla As DataGridView = CType(Campo(frm, "dgvTransportes"), DataGridView)
+                Dim unidades = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("unidad").Value.ToString.Trim).ToList()
+                Assert.Contains("9135", unidades)
+                Assert.Contains("9136", unidades)
+                frm.Close()
+                Pausa(0.5)
+                Assert.True(frm.IsDisposed)
+            End Using
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM cat_unidades WHERE Unidad IN (@p0,@p1)", 9135, 9136)
+            If estado Then Sql("DELETE FROM tblconceptostk WHERE ctipodoc=30")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub VerEmbarquesCargaElEmbarqueEscogidoEnLaHoja()
         AbreEmpresaDemo()

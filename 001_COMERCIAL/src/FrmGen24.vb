@@ -18,7 +18,7 @@ Public Class FrmGen24
             Me.BackColor = System.Drawing.SystemColors.Control
             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 4)
             txtYear.Text = Date.Today.Year.ToString
-            cmbDiaSem.Text = cmbDiaSem.GetItemText(1)
+            cmbDiaSem.Text = cmbDiaSem.GetItemText(cmbDiaSem.Items(1))
             Dim MyR = ICLSDevuelveDts.DevuelveValor("numsemana", "tblcalendario", "where anio = " & txtYear.Text, "S")
 
             If MyR = "1" Then
@@ -91,7 +91,7 @@ Public Class FrmGen24
 
         For Each row As DataGridViewRow In dgvSemanas.Rows
             If Not row.Cells(0).Value Is Nothing Then
-                IClsManttoTablas.operacion("INSERT INTO tblcalendario (numsemana,diaini,diafin,anio,estado) values(" & row.Cells(0).Value & ",'" & row.Cells(1).Value & "','" & row.Cells(2).Value & "'," & row.Cells(3).Value & ",'T')")
+                IClsManttoTablas.operacion("INSERT INTO tblcalendario (numsemana,diaini,diafin,anio,estado) values(" & row.Cells(0).Value & ",'" & CDate(row.Cells(1).Value).ToString("yyyyMMdd") & "','" & CDate(row.Cells(2).Value).ToString("yyyyMMdd") & "'," & row.Cells(3).Value & ",'T')")
             End If
         Next
     End Sub

@@ -17,12 +17,14 @@ Public Class DestajoTests
         frm.Show()
         CType(Campo(frm, "dtInicio"), DateTimePicker).Value = New Date(2031, 1, 1)
         CType(Campo(frm, "dtfinal"), DateTimePicker).Value = New Date(2031, 12, 31)
-        CType(Campo(frm, "cmbDiaSem"), ComboBox).SelectedIndex = 1   ' semanas que cierran en domingo
+        ' Al abrir, la semana empieza en lunes (cierra en domingo) y Generar ya se puede usar.
+        Assert.Equal("Lunes", CType(Campo(frm, "cmbDiaSem"), ComboBox).Text)
+        Assert.True(CType(Campo(frm, "btnGenerar"), Button).Enabled)
         Llama(frm, "btnGenerar_Click", frm, EventArgs.Empty)
         Dim semanas As DataGridView = CType(Campo(frm, "dgvSemanas"), DataGridView)
         Assert.Equal(New Date(2031, 1, 5), CDate(semanas.Rows(0).Cells(2).Value))
         Assert.Equal(New Date(2031, 1, 6), CDate(semanas.Rows(1).Cells(1).Value))
-        Llama(frm, "escribeSql")
+        EnCulturaMx(Sub() Llama(frm, "escribeSql"))   ' fechas dd/MM del programa
         Try
             Dim dt As DataTable = Sql("SELECT numsemana, diaini, diafin FROM tblcalendario WHERE anio=@p0 ORDER BY diaini", 2031)
             Assert.Equal(semanas.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(0).Value IsNot Nothing), dt.Rows.Count)

@@ -8,7 +8,7 @@ Partial Public Class FrmEmb01
 
 
     ''' <summary>
-    ''' Resets the screen for a new shipment: all groups are locked and only Agregar and Aceptar are
+    ''' Resets the screen for a new shipment: all groups are open and only Agregar and Aceptar are
     ''' enabled.
     ''' </summary>
     Private Sub tstcancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstNuevo.Click
@@ -18,12 +18,12 @@ Partial Public Class FrmEmb01
             DgvDetalle.Rows.Clear()
             Call IClsLlenaControl.Mensaje(LblInfo, picMsg)
 
-            grb01.Enabled = False
-            grb02.Enabled = False
-            grb03.Enabled = False
-            grb04.Enabled = False
-            grb05.Enabled = False
-            grb06.Enabled = False
+            grb01.Enabled = True
+            grb02.Enabled = True
+            grb03.Enabled = True
+            grb04.Enabled = True
+            grb05.Enabled = True
+            grb06.Enabled = True
             ActivarDesactivar(True, True, False, False, False, False, False)
             Me.txtInstruccion.Enabled = True
             txtEstatus.Text = ""

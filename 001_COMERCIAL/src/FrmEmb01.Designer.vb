@@ -243,10 +243,10 @@ Partial Class FrmEmb01
         Me.TbCEmb.Controls.Add(Me.TabPage1)
         Me.TbCEmb.Controls.Add(Me.TabPage2)
         Me.TbCEmb.ImageList = Me.ImageList1
-        Me.TbCEmb.Location = New System.Drawing.Point(25, 130)
+        Me.TbCEmb.Location = New System.Drawing.Point(25, 360)
         Me.TbCEmb.Name = "TbCEmb"
         Me.TbCEmb.SelectedIndex = 0
-        Me.TbCEmb.Size = New System.Drawing.Size(1005, 388)
+        Me.TbCEmb.Size = New System.Drawing.Size(1005, 560)
         Me.TbCEmb.TabIndex = 10
         '
         'TabPage1
@@ -270,9 +270,9 @@ Partial Class FrmEmb01
         Me.grb03.Controls.Add(Me.Panel2)
         Me.grb03.Controls.Add(Me.Panel4)
         Me.grb03.Controls.Add(Me.DgvDetalle)
-        Me.grb03.Location = New System.Drawing.Point(85, 200)
+        Me.grb03.Location = New System.Drawing.Point(3, 195)
         Me.grb03.Name = "grb03"
-        Me.grb03.Size = New System.Drawing.Size(896, 156)
+        Me.grb03.Size = New System.Drawing.Size(977, 156)
         Me.grb03.TabIndex = 13
         Me.grb03.TabStop = False
         '
@@ -604,20 +604,20 @@ Partial Class FrmEmb01
         '
         'grb05
         '
-        Me.grb05.Controls.Add(Me.Panel12)
         Me.grb05.Controls.Add(Me.txtFormaEmp)
         Me.grb05.Controls.Add(Me.Label8)
         Me.grb05.Controls.Add(Me.txtObserv)
-        Me.grb05.Controls.Add(Me.Panel7)
         Me.grb05.Controls.Add(Me.txtCantidad)
         Me.grb05.Controls.Add(Me.Label5)
-        Me.grb05.Controls.Add(Me.Panel5)
         Me.grb05.Controls.Add(Me.txtPiezaEmp)
         Me.grb05.Controls.Add(Me.Label6)
         Me.grb05.Controls.Add(Me.Label7)
-        Me.grb05.Location = New System.Drawing.Point(163, 195)
+        Me.grb05.Controls.Add(Me.Panel5)
+        Me.grb05.Controls.Add(Me.Panel7)
+        Me.grb05.Controls.Add(Me.Panel12)
+        Me.grb05.Location = New System.Drawing.Point(488, 355)
         Me.grb05.Name = "grb05"
-        Me.grb05.Size = New System.Drawing.Size(832, 163)
+        Me.grb05.Size = New System.Drawing.Size(492, 176)
         Me.grb05.TabIndex = 8
         Me.grb05.TabStop = False
         '
@@ -634,9 +634,9 @@ Partial Class FrmEmb01
         Me.txtFormaEmp.BackColor = System.Drawing.SystemColors.Control
         Me.txtFormaEmp.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtFormaEmp.Enabled = False
-        Me.txtFormaEmp.Location = New System.Drawing.Point(607, 50)
+        Me.txtFormaEmp.Location = New System.Drawing.Point(130, 80)
         Me.txtFormaEmp.Name = "txtFormaEmp"
-        Me.txtFormaEmp.Size = New System.Drawing.Size(282, 13)
+        Me.txtFormaEmp.Size = New System.Drawing.Size(178, 13)
         Me.txtFormaEmp.TabIndex = 284
         Me.txtFormaEmp.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -645,7 +645,7 @@ Partial Class FrmEmb01
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label8.Location = New System.Drawing.Point(13, 120)
+        Me.Label8.Location = New System.Drawing.Point(10, 110)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(92, 13)
         Me.Label8.TabIndex = 279
@@ -653,10 +653,10 @@ Partial Class FrmEmb01
         '
         'txtObserv
         '
-        Me.txtObserv.Location = New System.Drawing.Point(118, 119)
+        Me.txtObserv.Location = New System.Drawing.Point(130, 110)
         Me.txtObserv.Multiline = True
         Me.txtObserv.Name = "txtObserv"
-        Me.txtObserv.Size = New System.Drawing.Size(703, 37)
+        Me.txtObserv.Size = New System.Drawing.Size(350, 50)
         Me.txtObserv.TabIndex = 15
         '
         'Panel7
@@ -671,7 +671,7 @@ Partial Class FrmEmb01
         '
         Me.txtCantidad.BackColor = System.Drawing.SystemColors.Control
         Me.txtCantidad.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtCantidad.Location = New System.Drawing.Point(289, 19)
+        Me.txtCantidad.Location = New System.Drawing.Point(130, 18)
         Me.txtCantidad.Name = "txtCantidad"
         Me.txtCantidad.Size = New System.Drawing.Size(178, 21)
         Me.txtCantidad.TabIndex = 5
@@ -681,7 +681,7 @@ Partial Class FrmEmb01
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label5.Location = New System.Drawing.Point(246, -1)
+        Me.Label5.Location = New System.Drawing.Point(10, 20)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(50, 13)
         Me.Label5.TabIndex = 264
@@ -700,9 +700,9 @@ Partial Class FrmEmb01
         Me.txtPiezaEmp.BackColor = System.Drawing.SystemColors.Control
         Me.txtPiezaEmp.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtPiezaEmp.Enabled = False
-        Me.txtPiezaEmp.Location = New System.Drawing.Point(595, 114)
+        Me.txtPiezaEmp.Location = New System.Drawing.Point(130, 50)
         Me.txtPiezaEmp.Name = "txtPiezaEmp"
-        Me.txtPiezaEmp.Size = New System.Drawing.Size(266, 13)
+        Me.txtPiezaEmp.Size = New System.Drawing.Size(178, 13)
         Me.txtPiezaEmp.TabIndex = 281
         Me.txtPiezaEmp.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -711,7 +711,7 @@ Partial Class FrmEmb01
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
         Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label6.Location = New System.Drawing.Point(475, 20)
+        Me.Label6.Location = New System.Drawing.Point(10, 50)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(108, 13)
         Me.Label6.TabIndex = 278
@@ -722,7 +722,7 @@ Partial Class FrmEmb01
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
         Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label7.Location = New System.Drawing.Point(584, 47)
+        Me.Label7.Location = New System.Drawing.Point(10, 80)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(117, 13)
         Me.Label7.TabIndex = 276
@@ -731,9 +731,9 @@ Partial Class FrmEmb01
         'grb04
         '
         Me.grb04.Controls.Add(Me.dgvLote)
-        Me.grb04.Location = New System.Drawing.Point(63, 182)
+        Me.grb04.Location = New System.Drawing.Point(3, 355)
         Me.grb04.Name = "grb04"
-        Me.grb04.Size = New System.Drawing.Size(921, 176)
+        Me.grb04.Size = New System.Drawing.Size(480, 176)
         Me.grb04.TabIndex = 10
         Me.grb04.TabStop = False
         '
@@ -777,7 +777,7 @@ Partial Class FrmEmb01
         Me.dgvLote.RowHeadersVisible = False
         Me.dgvLote.RowHeadersWidth = 99
         Me.dgvLote.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvLote.Size = New System.Drawing.Size(906, 158)
+        Me.dgvLote.Size = New System.Drawing.Size(465, 158)
         Me.dgvLote.TabIndex = 8
         '
         'DataGridViewTextBoxColumn8
@@ -1348,9 +1348,9 @@ Partial Class FrmEmb01
         Me.grb01.Controls.Add(Me.Panel9)
         Me.grb01.Controls.Add(Me.TxtElabora)
         Me.grb01.Controls.Add(Me.Label3)
-        Me.grb01.Location = New System.Drawing.Point(87, 6)
+        Me.grb01.Location = New System.Drawing.Point(25, 122)
         Me.grb01.Name = "grb01"
-        Me.grb01.Size = New System.Drawing.Size(901, 59)
+        Me.grb01.Size = New System.Drawing.Size(1005, 100)
         Me.grb01.TabIndex = 8
         Me.grb01.TabStop = False
         '
@@ -1380,7 +1380,7 @@ Partial Class FrmEmb01
         'btnVerEmbarques
         '
         Me.btnVerEmbarques.Image = My.Resources.Resources.tranporte1
-        Me.btnVerEmbarques.Location = New System.Drawing.Point(610, 15)
+        Me.btnVerEmbarques.Location = New System.Drawing.Point(330, 15)
         Me.btnVerEmbarques.Name = "btnVerEmbarques"
         Me.btnVerEmbarques.Size = New System.Drawing.Size(85, 24)
         Me.btnVerEmbarques.TabIndex = 3
@@ -1398,9 +1398,9 @@ Partial Class FrmEmb01
         Me.Panel14.Controls.Add(Me.btnBusca)
         Me.Panel14.Controls.Add(Me.TxtCodUni)
         Me.Panel14.Controls.Add(Me.Label21)
-        Me.Panel14.Location = New System.Drawing.Point(-10, 14)
+        Me.Panel14.Location = New System.Drawing.Point(0, 50)
         Me.Panel14.Name = "Panel14"
-        Me.Panel14.Size = New System.Drawing.Size(910, 45)
+        Me.Panel14.Size = New System.Drawing.Size(1000, 45)
         Me.Panel14.TabIndex = 3
         '
         'Label31
@@ -1432,7 +1432,7 @@ Partial Class FrmEmb01
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.SystemColors.Control
         Me.Label16.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label16.Location = New System.Drawing.Point(11, 25)
+        Me.Label16.Location = New System.Drawing.Point(11, 15)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(37, 13)
         Me.Label16.TabIndex = 293
@@ -1451,7 +1451,7 @@ Partial Class FrmEmb01
         Me.txtNomUni.BackColor = System.Drawing.SystemColors.Control
         Me.txtNomUni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomUni.Enabled = False
-        Me.txtNomUni.Location = New System.Drawing.Point(50, 23)
+        Me.txtNomUni.Location = New System.Drawing.Point(290, 15)
         Me.txtNomUni.Name = "txtNomUni"
         Me.txtNomUni.Size = New System.Drawing.Size(224, 13)
         Me.txtNomUni.TabIndex = 369
@@ -1471,7 +1471,7 @@ Partial Class FrmEmb01
         Me.btnBusca.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnBusca.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnBusca.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnBusca.Location = New System.Drawing.Point(179, 15)
+        Me.btnBusca.Location = New System.Drawing.Point(150, 10)
         Me.btnBusca.Name = "btnBusca"
         Me.btnBusca.Size = New System.Drawing.Size(54, 24)
         Me.btnBusca.TabIndex = 6
@@ -1484,7 +1484,7 @@ Partial Class FrmEmb01
         Me.TxtCodUni.BackColor = System.Drawing.SystemColors.Control
         Me.TxtCodUni.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.TxtCodUni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TxtCodUni.Location = New System.Drawing.Point(-35, 15)
+        Me.TxtCodUni.Location = New System.Drawing.Point(60, 12)
         Me.TxtCodUni.Name = "TxtCodUni"
         Me.TxtCodUni.Size = New System.Drawing.Size(87, 21)
         Me.TxtCodUni.TabIndex = 4
@@ -1494,7 +1494,7 @@ Partial Class FrmEmb01
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.SystemColors.Control
         Me.Label21.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label21.Location = New System.Drawing.Point(61, 7)
+        Me.Label21.Location = New System.Drawing.Point(215, 15)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(72, 13)
         Me.Label21.TabIndex = 273
@@ -1502,7 +1502,7 @@ Partial Class FrmEmb01
         '
         'dtpEmbarques
         '
-        Me.dtpEmbarques.Location = New System.Drawing.Point(506, 18)
+        Me.dtpEmbarques.Location = New System.Drawing.Point(215, 18)
         Me.dtpEmbarques.Name = "dtpEmbarques"
         Me.dtpEmbarques.Size = New System.Drawing.Size(96, 20)
         Me.dtpEmbarques.TabIndex = 0
@@ -1512,7 +1512,7 @@ Partial Class FrmEmb01
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label2.Location = New System.Drawing.Point(530, 5)
+        Me.Label2.Location = New System.Drawing.Point(170, 20)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(40, 13)
         Me.Label2.TabIndex = 9
@@ -1531,7 +1531,7 @@ Partial Class FrmEmb01
         Me.txtFolio.BackColor = System.Drawing.SystemColors.Control
         Me.txtFolio.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.txtFolio.Enabled = False
-        Me.txtFolio.Location = New System.Drawing.Point(193, 19)
+        Me.txtFolio.Location = New System.Drawing.Point(60, 18)
         Me.txtFolio.Name = "txtFolio"
         Me.txtFolio.Size = New System.Drawing.Size(87, 17)
         Me.txtFolio.TabIndex = 18
@@ -1541,7 +1541,7 @@ Partial Class FrmEmb01
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
         Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label1.Location = New System.Drawing.Point(128, 7)
+        Me.Label1.Location = New System.Drawing.Point(10, 20)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(34, 13)
         Me.Label1.TabIndex = 271
@@ -1559,7 +1559,7 @@ Partial Class FrmEmb01
         '
         Me.TxtElabora.BackColor = System.Drawing.SystemColors.Control
         Me.TxtElabora.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TxtElabora.Location = New System.Drawing.Point(616, 33)
+        Me.TxtElabora.Location = New System.Drawing.Point(500, 18)
         Me.TxtElabora.Name = "TxtElabora"
         Me.TxtElabora.Size = New System.Drawing.Size(282, 20)
         Me.TxtElabora.TabIndex = 51
@@ -1569,7 +1569,7 @@ Partial Class FrmEmb01
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
         Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label3.Location = New System.Drawing.Point(572, 35)
+        Me.Label3.Location = New System.Drawing.Point(440, 20)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(48, 13)
         Me.Label3.TabIndex = 14
@@ -1581,9 +1581,9 @@ Partial Class FrmEmb01
         Me.grb06.Controls.Add(Me.Panel10)
         Me.grb06.Controls.Add(Me.Label15)
         Me.grb06.Controls.Add(Me.dgvEmbarques)
-        Me.grb06.Location = New System.Drawing.Point(222, 105)
+        Me.grb06.Location = New System.Drawing.Point(25, 225)
         Me.grb06.Name = "grb06"
-        Me.grb06.Size = New System.Drawing.Size(764, 14)
+        Me.grb06.Size = New System.Drawing.Size(1005, 130)
         Me.grb06.TabIndex = 19
         Me.grb06.TabStop = False
         '
@@ -1604,7 +1604,7 @@ Partial Class FrmEmb01
         Me.Panel10.BackgroundImage = CType(resources.GetObject("Panel10.BackgroundImage"), System.Drawing.Image)
         Me.Panel10.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.Panel10.Controls.Add(Me.Label12)
-        Me.Panel10.Location = New System.Drawing.Point(13, -13)
+        Me.Panel10.Location = New System.Drawing.Point(13, 0)
         Me.Panel10.Name = "Panel10"
         Me.Panel10.Size = New System.Drawing.Size(195, 30)
         Me.Panel10.TabIndex = 275
@@ -1625,7 +1625,7 @@ Partial Class FrmEmb01
         '
         Me.Label15.AutoSize = True
         Me.Label15.ForeColor = System.Drawing.Color.Red
-        Me.Label15.Location = New System.Drawing.Point(217, -6)
+        Me.Label15.Location = New System.Drawing.Point(217, 10)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(168, 15)
         Me.Label15.TabIndex = 2
@@ -1658,7 +1658,7 @@ Partial Class FrmEmb01
         DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvEmbarques.DefaultCellStyle = DataGridViewCellStyle3
-        Me.dgvEmbarques.Location = New System.Drawing.Point(82, 5)
+        Me.dgvEmbarques.Location = New System.Drawing.Point(6, 30)
         Me.dgvEmbarques.Name = "dgvEmbarques"
         Me.dgvEmbarques.ReadOnly = True
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
@@ -1673,7 +1673,7 @@ Partial Class FrmEmb01
         Me.dgvEmbarques.RowHeadersWidth = 66
         Me.dgvEmbarques.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.dgvEmbarques.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvEmbarques.Size = New System.Drawing.Size(642, 85)
+        Me.dgvEmbarques.Size = New System.Drawing.Size(990, 95)
         Me.dgvEmbarques.TabIndex = 5
         '
         'folio
@@ -1844,16 +1844,16 @@ Partial Class FrmEmb01
         '
         'txtInstruccion
         '
-        Me.txtInstruccion.Location = New System.Drawing.Point(1085, 207)
+        Me.txtInstruccion.Location = New System.Drawing.Point(1035, 225)
         Me.txtInstruccion.Multiline = True
         Me.txtInstruccion.Name = "txtInstruccion"
-        Me.txtInstruccion.Size = New System.Drawing.Size(401, 144)
+        Me.txtInstruccion.Size = New System.Drawing.Size(165, 130)
         Me.txtInstruccion.TabIndex = 4
         '
         'Label30
         '
         Me.Label30.AutoSize = True
-        Me.Label30.Location = New System.Drawing.Point(1136, 191)
+        Me.Label30.Location = New System.Drawing.Point(1040, 205)
         Me.Label30.Name = "Label30"
         Me.Label30.Size = New System.Drawing.Size(74, 13)
         Me.Label30.TabIndex = 10
@@ -1866,7 +1866,7 @@ Partial Class FrmEmb01
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.pnlMsg.Controls.Add(Me.picMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(3, 518)
+        Me.pnlMsg.Location = New System.Drawing.Point(3, 925)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(1201, 29)
         Me.pnlMsg.TabIndex = 11
@@ -2146,7 +2146,7 @@ Partial Class FrmEmb01
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1207, 554)
+        Me.ClientSize = New System.Drawing.Size(1207, 960)
         Me.Controls.Add(Me.Label33)
         Me.Controls.Add(Me.TbCEmb)
         Me.Controls.Add(Me.Label30)

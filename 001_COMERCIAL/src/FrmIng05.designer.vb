@@ -172,7 +172,7 @@ Partial Class FrmIng05
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.Color.Transparent
-        Me.Label6.Location = New System.Drawing.Point(9, 103)
+        Me.Label6.Location = New System.Drawing.Point(9, 211)
         Me.Label6.Margin = New System.Windows.Forms.Padding(5, 6, 5, 0)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(160, 25)
@@ -190,7 +190,7 @@ Partial Class FrmIng05
         Me.Panel10.Controls.Add(Me.Label7)
         Me.Panel10.Controls.Add(Me.txtCMaquina)
         Me.Panel10.Controls.Add(Me.Label8)
-        Me.Panel10.Location = New System.Drawing.Point(321, 87)
+        Me.Panel10.Location = New System.Drawing.Point(200, 206)
         Me.Panel10.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)
         Me.Panel10.Name = "Panel10"
         Me.Panel10.Size = New System.Drawing.Size(1436, 82)
@@ -254,7 +254,7 @@ Partial Class FrmIng05
         Me.txtCMaquina.BackColor = System.Drawing.SystemColors.Control
         Me.txtCMaquina.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCMaquina.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCMaquina.Location = New System.Drawing.Point(-17, 13)
+        Me.txtCMaquina.Location = New System.Drawing.Point(250, 13)
         Me.txtCMaquina.Margin = New System.Windows.Forms.Padding(5, 5, 18, 5)
         Me.txtCMaquina.Name = "txtCMaquina"
         Me.txtCMaquina.Size = New System.Drawing.Size(161, 30)
@@ -276,7 +276,7 @@ Partial Class FrmIng05
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Location = New System.Drawing.Point(321, 59)
+        Me.Label1.Location = New System.Drawing.Point(9, 165)
         Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(94, 25)
@@ -287,7 +287,7 @@ Partial Class FrmIng05
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.Color.Transparent
-        Me.Label4.Location = New System.Drawing.Point(6, 3)
+        Me.Label4.Location = New System.Drawing.Point(9, 100)
         Me.Label4.Margin = New System.Windows.Forms.Padding(9, 0, 2, 0)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(95, 25)
@@ -305,7 +305,7 @@ Partial Class FrmIng05
         Me.Panel6.Controls.Add(Me.Label2)
         Me.Panel6.Controls.Add(Me.txtCMolde)
         Me.Panel6.Controls.Add(Me.Label3)
-        Me.Panel6.Location = New System.Drawing.Point(4, 101)
+        Me.Panel6.Location = New System.Drawing.Point(200, 160)
         Me.Panel6.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)
         Me.Panel6.Name = "Panel6"
         Me.Panel6.Size = New System.Drawing.Size(1067, 43)
@@ -369,7 +369,7 @@ Partial Class FrmIng05
         Me.txtCMolde.BackColor = System.Drawing.SystemColors.Control
         Me.txtCMolde.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCMolde.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCMolde.Location = New System.Drawing.Point(-193, 37)
+        Me.txtCMolde.Location = New System.Drawing.Point(20, 6)
         Me.txtCMolde.Margin = New System.Windows.Forms.Padding(5, 9, 5, 12)
         Me.txtCMolde.Name = "txtCMolde"
         Me.txtCMolde.Size = New System.Drawing.Size(95, 30)
@@ -398,7 +398,7 @@ Partial Class FrmIng05
         Me.Panel2.Controls.Add(Me.Label5)
         Me.Panel2.Controls.Add(Me.txtCProducto)
         Me.Panel2.Controls.Add(Me.Label9)
-        Me.Panel2.Location = New System.Drawing.Point(1039, 59)
+        Me.Panel2.Location = New System.Drawing.Point(200, 90)
         Me.Panel2.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(718, 67)
@@ -462,10 +462,10 @@ Partial Class FrmIng05
         Me.txtCProducto.BackColor = System.Drawing.SystemColors.Control
         Me.txtCProducto.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCProducto.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCProducto.Location = New System.Drawing.Point(-669, 17)
+        Me.txtCProducto.Location = New System.Drawing.Point(440, 37)
         Me.txtCProducto.Margin = New System.Windows.Forms.Padding(5, 11, 13, 5)
         Me.txtCProducto.Name = "txtCProducto"
-        Me.txtCProducto.Size = New System.Drawing.Size(961, 30)
+        Me.txtCProducto.Size = New System.Drawing.Size(220, 30)
         Me.txtCProducto.TabIndex = 0
         '
         'Label9
@@ -487,7 +487,7 @@ Partial Class FrmIng05
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.lblMensajes)
-        Me.pnlMsg.Location = New System.Drawing.Point(1359, 159)
+        Me.pnlMsg.Location = New System.Drawing.Point(200, 466)
         Me.pnlMsg.Margin = New System.Windows.Forms.Padding(4, 9, 4, 11)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(1399, 172)
@@ -534,7 +534,7 @@ Partial Class FrmIng05
         Me.Panel13.Controls.Add(Me.txtCiclo)
         Me.Panel13.Controls.Add(Me.txtPxH)
         Me.Panel13.Controls.Add(Me.Label10)
-        Me.Panel13.Location = New System.Drawing.Point(329, 143)
+        Me.Panel13.Location = New System.Drawing.Point(200, 291)
         Me.Panel13.Margin = New System.Windows.Forms.Padding(5, 5, 5, 11)
         Me.Panel13.Name = "Panel13"
         Me.Panel13.Size = New System.Drawing.Size(1403, 172)
@@ -652,10 +652,10 @@ Partial Class FrmIng05
         Me.txtCiclo.BackColor = System.Drawing.SystemColors.Control
         Me.txtCiclo.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCiclo.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCiclo.Location = New System.Drawing.Point(-166, 56)
+        Me.txtCiclo.Location = New System.Drawing.Point(140, 82)
         Me.txtCiclo.Margin = New System.Windows.Forms.Padding(4, 21, 5, 10)
         Me.txtCiclo.Name = "txtCiclo"
-        Me.txtCiclo.Size = New System.Drawing.Size(542, 30)
+        Me.txtCiclo.Size = New System.Drawing.Size(250, 30)
         Me.txtCiclo.TabIndex = 19
         Me.txtCiclo.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -688,7 +688,7 @@ Partial Class FrmIng05
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.Color.Transparent
-        Me.Label11.Location = New System.Drawing.Point(1049, -10)
+        Me.Label11.Location = New System.Drawing.Point(9, 296)
         Me.Label11.Margin = New System.Windows.Forms.Padding(5, 7, 4, 0)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(190, 25)
@@ -699,7 +699,7 @@ Partial Class FrmIng05
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 20.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1348, 909)
+        Me.ClientSize = New System.Drawing.Size(1760, 909)
         Me.Controls.Add(Me.Label11)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.Label1)

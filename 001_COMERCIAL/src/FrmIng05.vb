@@ -386,7 +386,7 @@ Public Class FrmIng05
     End Sub
 
     Private Sub txtCiclo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCiclo.KeyPress
-        Call ICLSLlenaControl.numeros(e, txtCiclo, 1, 4)
+        Call ICLSLlenaControl.numeros(e, txtCiclo, 19, 4)
     End Sub
 
     Private Sub txtCiclo_TextChanged(sender As Object, e As EventArgs) Handles txtCiclo.TextChanged
@@ -434,7 +434,7 @@ Public Class FrmIng05
     End Sub
 
     Private Sub txtPiezasFabricar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPiezasFabricar.KeyPress
-        Call ICLSLlenaControl.numeros(e, txtPiezasFabricar, 2, 2)
+        Call ICLSLlenaControl.numeros(e, txtPiezasFabricar, 19, 2)
     End Sub
     Private Sub txtPiezasFabricar_TextChanged(sender As Object, e As EventArgs) Handles txtPiezasFabricar.TextChanged
         ' Runs only in batch mode, and only when both hours and pieces hold something other than

@@ -198,13 +198,13 @@ Partial Class FrmIng08
         '
         Me.Panel6.BackColor = System.Drawing.SystemColors.Control
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Controls.Add(Me.Panel1)
         Me.Panel6.Controls.Add(Me.txtUEstruc)
+        Me.Panel6.Controls.Add(Me.Panel1)
         Me.Panel6.Controls.Add(Me.Label13)
-        Me.Panel6.Controls.Add(Me.Panel14)
         Me.Panel6.Controls.Add(Me.txtUAdmin)
-        Me.Panel6.Controls.Add(Me.Panel16)
+        Me.Panel6.Controls.Add(Me.Panel14)
         Me.Panel6.Controls.Add(Me.txtFacConv)
+        Me.Panel6.Controls.Add(Me.Panel16)
         Me.Panel6.Controls.Add(Me.Label2)
         Me.Panel6.Controls.Add(Me.Label1)
         Me.Panel6.Controls.Add(Me.Label10)
@@ -400,9 +400,9 @@ Partial Class FrmIng08
         '
         Me.Panel5.BackColor = System.Drawing.SystemColors.Control
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel5.Controls.Add(Me.Panel4)
         Me.Panel5.Controls.Add(Me.Label9)
         Me.Panel5.Controls.Add(Me.txtConProducto)
+        Me.Panel5.Controls.Add(Me.Panel4)
         Me.Panel5.Location = New System.Drawing.Point(19, 71)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.Size = New System.Drawing.Size(469, 35)

@@ -318,7 +318,7 @@ Public Class FrmIng08
 
     Private Sub txtFacConv_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFacConv.KeyPress
         Dim decimales As Integer = ICLSDevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=26 AND ctipodoc=120", "S").Trim
-        ICLSLlenaControl.Numeros(e, txtFacConv, 0, decimales)
+        ICLSLlenaControl.Numeros(e, txtFacConv, 19, decimales)
     End Sub
 
     Private Sub txtFacConv_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFacConv.TextChanged

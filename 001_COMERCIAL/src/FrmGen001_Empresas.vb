@@ -237,6 +237,7 @@ Public Class FrmGen001_Empresas
 
             ' Reconnects once tables and indexes are in place.
             OdbConnection.CreaConnection(BaseDatos, OdbConnection.sTipoSistema)
+            OdbConnection.iDecimalesUnidades = Val(ClsCreaConnect.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=26 AND ctipodoc=120", "S"))
 
             bInicializaPri = 2
             Me.Close()

@@ -83,13 +83,13 @@ Public Class FrmIng14
                     nomext = iCLSdevuelveDts.DevuelveValor("cnombrep01", "mgw10005", "where cidprodu01=" & DTtemporal(p).Item(3), "S").Trim
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                     ddgtoext = iCLSdevuelveDts.DevuelveValor("CCODIGOPRODUCTO", "admProductos", "where CIDPRODUCTO=" & DTtemporal(p).Item(3), "S").Trim
-                    nomext = iCLSdevuelveDts.DevuelveValor("CNOMBREPRODUCTO", "admProductos", "where CIDPRODUCTO=" & DTtemporal(p).Item(2), "S").Trim
+                    nomext = iCLSdevuelveDts.DevuelveValor("CNOMBREPRODUCTO", "admProductos", "where CIDPRODUCTO=" & DTtemporal(p).Item(3), "S").Trim
                 Else
                     ddgtoext = iCLSdevuelveDts.DevuelveValor("ProductKey", "orgProduct", "where ProductID=" & DTtemporal(p).Item(2), "S").Trim
                     nomext = iCLSdevuelveDts.DevuelveValor("ProductName", "orgProduct", "where ProductID=" & DTtemporal(p).Item(2), "S").Trim
                 End If
             End If
-            CNOMBREP = DTtemporal.Rows(p).Item(6).ToString().Trim
+            CNOMBREP = DTtemporal.Rows(p).Item(7).ToString().Trim
             If CNOMBREP.Contains("E") Then
                 Dim Number As String = CNOMBREP.Substring(0, CNOMBREP.IndexOf("E"))
                 Dim exponent As Integer = CInt(CNOMBREP.Substring(CNOMBREP.IndexOf("E") + 1))
@@ -117,9 +117,9 @@ Public Class FrmIng14
             End If
             nodo.ImageIndex = [endif]
 
-            If DTtemporal.Rows(p).Item(12).ToString().Trim = "4" Or _
-            DTtemporal.Rows(p).Item(13).ToString().Trim = "2" Or _
-            DTtemporal.Rows(p).Item(16).ToString().Trim = "1" Then
+            If DTtemporal.Rows(p).Item(6).ToString().Trim = "4" Or _
+            DTtemporal.Rows(p).Item(6).ToString().Trim = "2" Or _
+            DTtemporal.Rows(p).Item(6).ToString().Trim = "1" Then
                 Me.padre = iCLSdevuelveDts.DevuelveValor("codigo", "ESTRUC_PRODUCTO", _
                                     "WHERE Idprodu01=" + Trim(DTtemporal.Rows(p).Item(3)) + " and N_Optimo=" + OdbConnection.GCampo1 + " and padre='0'", "S").Trim
                 nodo.Expand()
@@ -161,9 +161,9 @@ Public Class FrmIng14
                 DTtemporal = iCLSdevuelveDts.DevuelveDTS("EP.padre,EP.codigo,EP.producto,EP.idprodu01,M5.ProductKey,M5.ProductName,EP.Comp_mt,EP.Cantidad,EP.Id_Molde,EP.Rh,comp_mt,EP.Proceso,EP.nombre", "ESTRUC_PRODUCTO as EP INNER JOIN orgProduct as M5 ON EP.idprodu01=M5.ProductID", "WHERE idprodu01=" + ddId + "  AND Padre='0' AND N_optimo=" + CodigoOptimo + " and id_molde=" + OdbConnection.GCampo3, 0).Tables(0)
             End If
             If (DTtemporal.Rows.Count > 0) Then
-                Me.padre = Trim(DTtemporal.Rows(0).Item(2))
+                Me.padre = Trim(DTtemporal.Rows(0).Item(1))
                 For p As Integer = 0 To DTtemporal.Rows.Count - 1
-                    productoNombre = iCLSdevuelveDts.DevuelveValor("nombre", "procesos", "WHERE clave='" & Replace(DTtemporal.Rows(p).Item(12).ToString(), "'", "''") & "'", "S").Trim
+                    productoNombre = iCLSdevuelveDts.DevuelveValor("nombre", "procesos", "WHERE clave='" & Replace(DTtemporal.Rows(p).Item(11).ToString(), "'", "''") & "'", "S").Trim
                     If productoNombre = "NULL" Then
                         productoNombre = "N/A"
                     End If
@@ -186,7 +186,7 @@ Public Class FrmIng14
                         CNOMBREP = Result
                     End If
                     nodo = Me.TreeGridView1.Nodes.Add(
-                        DTtemporal.Rows(p).Item(7).ToString().Trim,
+                        DTtemporal.Rows(p).Item(4).ToString().Trim,
                         DTtemporal.Rows(p).Item(5).ToString().Trim,
                         FormatNumber(CNOMBREP, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False),
                         productoNombre.Trim,

@@ -36,7 +36,7 @@ Partial Public Class FrmIng24
                 unidad = ICLSDevuelveDts.DevuelveValor("ItemValue", "orgProduct INNER JOIN engRefCombo ON orgProduct.Unit=engRefCombo.ItemValue", "WHERE ProductID=" & dtsRecursiva(ii).Item("cidproducto"), "S")
             End If
 
-            If ICLSDevuelveDts.DevuelveValor("FactConv", "unidad_conversion", "where cidprodu01=" & dtsRecursiva(ii).Item("cidproducto").ToString.Trim, "I") = 0 Then
+            If ICLSDevuelveDts.DevuelveValor("FactConv", "unidad_conversion", "where cidprodu01=" & dtsRecursiva(ii).Item("cidproducto").ToString.Trim, "I") <> 0 Then
                 Dim UMFAC As String = ""
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     UMFAC = ICLSDevuelveDts.DevuelveValor("um.CABREVIA01", "mgw10026 um inner join unidad_conversion uc on uc.uidestruc = um.CIDUNIDAD", "where uc.cidprodu01 = " & dtsRecursiva(ii).Item("cidproducto").ToString.Trim, "S")

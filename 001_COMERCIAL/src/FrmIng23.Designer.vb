@@ -106,7 +106,7 @@ Partial Class FrmIng23
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(-13, 152)
+        Me.pnlMsg.Location = New System.Drawing.Point(4, 880)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(641, 39)
         Me.pnlMsg.TabIndex = 9
@@ -235,7 +235,7 @@ Partial Class FrmIng23
         Me.grbEncabezado.Controls.Add(Me.TxtCodigo)
         Me.grbEncabezado.Controls.Add(Me.Label5)
         Me.grbEncabezado.Controls.Add(Me.Label4)
-        Me.grbEncabezado.Location = New System.Drawing.Point(-186, 177)
+        Me.grbEncabezado.Location = New System.Drawing.Point(4, 60)
         Me.grbEncabezado.Name = "grbEncabezado"
         Me.grbEncabezado.Size = New System.Drawing.Size(967, 810)
         Me.grbEncabezado.TabIndex = 12
@@ -247,9 +247,9 @@ Partial Class FrmIng23
         Me.Panel4.Controls.Add(Me.Label11)
         Me.Panel4.Controls.Add(Me.txtResult)
         Me.Panel4.Controls.Add(Me.Button1)
-        Me.Panel4.Location = New System.Drawing.Point(-836, -860)
+        Me.Panel4.Location = New System.Drawing.Point(10, 590)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(1477, 1288)
+        Me.Panel4.Size = New System.Drawing.Size(950, 60)
         Me.Panel4.TabIndex = 40
         '
         'Label11
@@ -266,7 +266,7 @@ Partial Class FrmIng23
         '
         Me.txtResult.Location = New System.Drawing.Point(95, 32)
         Me.txtResult.Name = "txtResult"
-        Me.txtResult.Size = New System.Drawing.Size(1345, 20)
+        Me.txtResult.Size = New System.Drawing.Size(840, 20)
         Me.txtResult.TabIndex = 1
         '
         'Button1
@@ -590,7 +590,7 @@ Partial Class FrmIng23
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvValores.DefaultCellStyle = DataGridViewCellStyle2
-        Me.dgvValores.Location = New System.Drawing.Point(-125, 22)
+        Me.dgvValores.Location = New System.Drawing.Point(10, 60)
         Me.dgvValores.Name = "dgvValores"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
@@ -602,7 +602,7 @@ Partial Class FrmIng23
         Me.dgvValores.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
         Me.dgvValores.RowHeadersVisible = False
         Me.dgvValores.RowHeadersWidth = 165
-        Me.dgvValores.Size = New System.Drawing.Size(428, 711)
+        Me.dgvValores.Size = New System.Drawing.Size(428, 480)
         Me.dgvValores.TabIndex = 23
         '
         'DataGridViewTextBoxColumn1
@@ -639,9 +639,9 @@ Partial Class FrmIng23
         Me.Panel8.BackgroundImage = CType(resources.GetObject("Panel8.BackgroundImage"), System.Drawing.Image)
         Me.Panel8.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel8.Controls.Add(Me.Label9)
-        Me.Panel8.Location = New System.Drawing.Point(513, 9)
+        Me.Panel8.Location = New System.Drawing.Point(450, 60)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(549, 34)
+        Me.Panel8.Size = New System.Drawing.Size(500, 34)
         Me.Panel8.TabIndex = 30
         '
         'Label9
@@ -654,7 +654,7 @@ Partial Class FrmIng23
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(144, 15)
         Me.Label9.TabIndex = 1
-        Me.Label9.Text = "Fómulas"
+        Me.Label9.Text = "Fórmulas"
         '
         'DgvFormulas
         '
@@ -682,7 +682,7 @@ Partial Class FrmIng23
         DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DgvFormulas.DefaultCellStyle = DataGridViewCellStyle5
-        Me.DgvFormulas.Location = New System.Drawing.Point(537, 49)
+        Me.DgvFormulas.Location = New System.Drawing.Point(450, 94)
         Me.DgvFormulas.Name = "DgvFormulas"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Control
@@ -694,7 +694,7 @@ Partial Class FrmIng23
         Me.DgvFormulas.RowHeadersDefaultCellStyle = DataGridViewCellStyle6
         Me.DgvFormulas.RowHeadersVisible = False
         Me.DgvFormulas.RowHeadersWidth = 56
-        Me.DgvFormulas.Size = New System.Drawing.Size(560, 674)
+        Me.DgvFormulas.Size = New System.Drawing.Size(500, 446)
         Me.DgvFormulas.TabIndex = 16
         '
         'Ccodigo
@@ -712,18 +712,18 @@ Partial Class FrmIng23
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(415, 575)
+        Me.Panel1.Location = New System.Drawing.Point(70, 575)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(885, 1)
+        Me.Panel1.Size = New System.Drawing.Size(880, 1)
         Me.Panel1.TabIndex = 15
         '
         'txtFormula
         '
         Me.txtFormula.BackColor = System.Drawing.SystemColors.Control
         Me.txtFormula.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtFormula.Location = New System.Drawing.Point(457, 551)
+        Me.txtFormula.Location = New System.Drawing.Point(70, 551)
         Me.txtFormula.Name = "txtFormula"
-        Me.txtFormula.Size = New System.Drawing.Size(843, 20)
+        Me.txtFormula.Size = New System.Drawing.Size(880, 20)
         Me.txtFormula.TabIndex = 7
         '
         'Label1
@@ -731,7 +731,7 @@ Partial Class FrmIng23
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
         Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label1.Location = New System.Drawing.Point(422, 554)
+        Me.Label1.Location = New System.Drawing.Point(10, 554)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(43, 13)
         Me.Label1.TabIndex = 17
@@ -744,7 +744,7 @@ Partial Class FrmIng23
         Me.bttnCodigo.ForeColor = System.Drawing.SystemColors.WindowText
         Me.bttnCodigo.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.bttnCodigo.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.bttnCodigo.Location = New System.Drawing.Point(1210, -108)
+        Me.bttnCodigo.Location = New System.Drawing.Point(380, 14)
         Me.bttnCodigo.Name = "bttnCodigo"
         Me.bttnCodigo.Size = New System.Drawing.Size(90, 29)
         Me.bttnCodigo.TabIndex = 32
@@ -755,35 +755,35 @@ Partial Class FrmIng23
         'Panel11
         '
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(588, -149)
+        Me.Panel11.Location = New System.Drawing.Point(570, 42)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(712, 1)
+        Me.Panel11.Size = New System.Drawing.Size(380, 1)
         Me.Panel11.TabIndex = 5
         '
         'TxtNombre
         '
         Me.TxtNombre.BackColor = System.Drawing.SystemColors.Control
         Me.TxtNombre.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TxtNombre.Location = New System.Drawing.Point(606, -139)
+        Me.TxtNombre.Location = New System.Drawing.Point(570, 20)
         Me.TxtNombre.Name = "TxtNombre"
-        Me.TxtNombre.Size = New System.Drawing.Size(672, 20)
+        Me.TxtNombre.Size = New System.Drawing.Size(380, 20)
         Me.TxtNombre.TabIndex = 3
         '
         'Panel10
         '
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel10.Location = New System.Drawing.Point(530, -170)
+        Me.Panel10.Location = New System.Drawing.Point(70, 40)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.Size = New System.Drawing.Size(759, 1)
+        Me.Panel10.Size = New System.Drawing.Size(300, 1)
         Me.Panel10.TabIndex = 2
         '
         'TxtCodigo
         '
         Me.TxtCodigo.BackColor = System.Drawing.SystemColors.Control
         Me.TxtCodigo.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TxtCodigo.Location = New System.Drawing.Point(537, -132)
+        Me.TxtCodigo.Location = New System.Drawing.Point(70, 20)
         Me.TxtCodigo.Name = "TxtCodigo"
-        Me.TxtCodigo.Size = New System.Drawing.Size(629, 18)
+        Me.TxtCodigo.Size = New System.Drawing.Size(300, 18)
         Me.TxtCodigo.TabIndex = 1
         '
         'Label5
@@ -791,7 +791,7 @@ Partial Class FrmIng23
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label5.Location = New System.Drawing.Point(480, -150)
+        Me.Label5.Location = New System.Drawing.Point(480, 22)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(78, 13)
         Me.Label5.TabIndex = 3
@@ -802,7 +802,7 @@ Partial Class FrmIng23
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
         Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label4.Location = New System.Drawing.Point(484, -192)
+        Me.Label4.Location = New System.Drawing.Point(10, 22)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(39, 13)
         Me.Label4.TabIndex = 1
@@ -822,7 +822,7 @@ Partial Class FrmIng23
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(807, 814)
+        Me.ClientSize = New System.Drawing.Size(980, 930)
         Me.Controls.Add(Me.pnlMsg)
         Me.Controls.Add(Me.pnlOpciones)
         Me.Controls.Add(Me.grbEncabezado)

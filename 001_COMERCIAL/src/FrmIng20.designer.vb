@@ -425,7 +425,7 @@ Partial Class FrmIng20
         Me.lblTitulo.BackColor = System.Drawing.Color.Transparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.lblTitulo.Location = New System.Drawing.Point(149, 0)
+        Me.lblTitulo.Location = New System.Drawing.Point(149, 40)
         Me.lblTitulo.Name = "lblTitulo"
         Me.lblTitulo.Size = New System.Drawing.Size(1607, 38)
         Me.lblTitulo.TabIndex = 2

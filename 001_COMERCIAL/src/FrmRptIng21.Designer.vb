@@ -162,9 +162,9 @@ Partial Class FrmRptIng21
         Me.grb01.Controls.Add(Me.Label7)
         Me.grb01.Controls.Add(Me.Label13)
         Me.grb01.Controls.Add(Me.Panel30)
-        Me.grb01.Location = New System.Drawing.Point(382, 75)
+        Me.grb01.Location = New System.Drawing.Point(7, 75)
         Me.grb01.Name = "grb01"
-        Me.grb01.Size = New System.Drawing.Size(504, 325)
+        Me.grb01.Size = New System.Drawing.Size(380, 150)
         Me.grb01.TabIndex = 220
         Me.grb01.TabStop = False
         '
@@ -174,7 +174,7 @@ Partial Class FrmRptIng21
         Me.Label18.BackColor = System.Drawing.Color.Transparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label18.Location = New System.Drawing.Point(141, 17)
+        Me.Label18.Location = New System.Drawing.Point(60, 84)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(100, 16)
         Me.Label18.TabIndex = 58
@@ -188,9 +188,9 @@ Partial Class FrmRptIng21
         Me.cmbFolioFin.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbFolioFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbFolioFin.FormattingEnabled = True
-        Me.cmbFolioFin.Location = New System.Drawing.Point(139, 39)
+        Me.cmbFolioFin.Location = New System.Drawing.Point(60, 100)
         Me.cmbFolioFin.Name = "cmbFolioFin"
-        Me.cmbFolioFin.Size = New System.Drawing.Size(258, 23)
+        Me.cmbFolioFin.Size = New System.Drawing.Size(300, 23)
         Me.cmbFolioFin.TabIndex = 39
         '
         'Label19
@@ -199,7 +199,7 @@ Partial Class FrmRptIng21
         Me.Label19.BackColor = System.Drawing.Color.Transparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label19.Location = New System.Drawing.Point(104, 42)
+        Me.Label19.Location = New System.Drawing.Point(10, 103)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(39, 16)
         Me.Label19.TabIndex = 56
@@ -211,9 +211,9 @@ Partial Class FrmRptIng21
         Me.cmbFolioInicio.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbFolioInicio.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbFolioInicio.FormattingEnabled = True
-        Me.cmbFolioInicio.Location = New System.Drawing.Point(139, 83)
+        Me.cmbFolioInicio.Location = New System.Drawing.Point(60, 52)
         Me.cmbFolioInicio.Name = "cmbFolioInicio"
-        Me.cmbFolioInicio.Size = New System.Drawing.Size(258, 23)
+        Me.cmbFolioInicio.Size = New System.Drawing.Size(300, 23)
         Me.cmbFolioInicio.TabIndex = 38
         '
         'Label7
@@ -222,7 +222,7 @@ Partial Class FrmRptIng21
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(108, 86)
+        Me.Label7.Location = New System.Drawing.Point(60, 36)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(35, 16)
         Me.Label7.TabIndex = 54
@@ -234,7 +234,7 @@ Partial Class FrmRptIng21
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label13.Location = New System.Drawing.Point(96, 115)
+        Me.Label13.Location = New System.Drawing.Point(10, 55)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(47, 16)
         Me.Label13.TabIndex = 52
@@ -242,14 +242,14 @@ Partial Class FrmRptIng21
         '
         'Panel30
         '
-        Me.Panel30.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Panel30.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel30.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel30.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel30.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel30.Controls.Add(Me.rdbFolio)
         Me.Panel30.Location = New System.Drawing.Point(1, 0)
         Me.Panel30.Name = "Panel30"
-        Me.Panel30.Size = New System.Drawing.Size(504, 31)
+        Me.Panel30.Size = New System.Drawing.Size(378, 31)
         Me.Panel30.TabIndex = 0
         '
         'rdbFolio
@@ -258,7 +258,7 @@ Partial Class FrmRptIng21
         Me.rdbFolio.Checked = True
         Me.rdbFolio.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFolio.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFolio.Location = New System.Drawing.Point(87, 1)
+        Me.rdbFolio.Location = New System.Drawing.Point(5, 4)
         Me.rdbFolio.Name = "rdbFolio"
         Me.rdbFolio.Size = New System.Drawing.Size(244, 21)
         Me.rdbFolio.TabIndex = 1
@@ -273,9 +273,9 @@ Partial Class FrmRptIng21
         Me.grb02.Controls.Add(Me.dtpFechaF)
         Me.grb02.Controls.Add(Me.dtpFechaI)
         Me.grb02.Controls.Add(Me.Panel31)
-        Me.grb02.Location = New System.Drawing.Point(892, 74)
+        Me.grb02.Location = New System.Drawing.Point(7, 230)
         Me.grb02.Name = "grb02"
-        Me.grb02.Size = New System.Drawing.Size(321, 325)
+        Me.grb02.Size = New System.Drawing.Size(380, 120)
         Me.grb02.TabIndex = 117
         Me.grb02.TabStop = False
         '
@@ -285,7 +285,7 @@ Partial Class FrmRptIng21
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(71, 227)
+        Me.Label21.Location = New System.Drawing.Point(10, 83)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(69, 16)
         Me.Label21.TabIndex = 22
@@ -297,7 +297,7 @@ Partial Class FrmRptIng21
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(60, 165)
+        Me.Label20.Location = New System.Drawing.Point(10, 48)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(80, 16)
         Me.Label20.TabIndex = 21
@@ -306,7 +306,7 @@ Partial Class FrmRptIng21
         'dtpFechaF
         '
         Me.dtpFechaF.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.dtpFechaF.Location = New System.Drawing.Point(80, 247)
+        Me.dtpFechaF.Location = New System.Drawing.Point(100, 80)
         Me.dtpFechaF.Name = "dtpFechaF"
         Me.dtpFechaF.Size = New System.Drawing.Size(166, 20)
         Me.dtpFechaF.TabIndex = 18
@@ -314,21 +314,21 @@ Partial Class FrmRptIng21
         'dtpFechaI
         '
         Me.dtpFechaI.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.dtpFechaI.Location = New System.Drawing.Point(80, 185)
+        Me.dtpFechaI.Location = New System.Drawing.Point(100, 45)
         Me.dtpFechaI.Name = "dtpFechaI"
         Me.dtpFechaI.Size = New System.Drawing.Size(166, 20)
         Me.dtpFechaI.TabIndex = 17
         '
         'Panel31
         '
-        Me.Panel31.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel31.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel31.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel31.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel31.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel31.Controls.Add(Me.rdbFecha)
-        Me.Panel31.Location = New System.Drawing.Point(2, 0)
+        Me.Panel31.Location = New System.Drawing.Point(1, 0)
         Me.Panel31.Name = "Panel31"
-        Me.Panel31.Size = New System.Drawing.Size(321, 31)
+        Me.Panel31.Size = New System.Drawing.Size(378, 31)
         Me.Panel31.TabIndex = 1
         '
         'rdbFecha
@@ -336,7 +336,7 @@ Partial Class FrmRptIng21
         Me.rdbFecha.BackColor = System.Drawing.Color.Transparent
         Me.rdbFecha.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFecha.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFecha.Location = New System.Drawing.Point(77, 13)
+        Me.rdbFecha.Location = New System.Drawing.Point(5, 4)
         Me.rdbFecha.Name = "rdbFecha"
         Me.rdbFecha.Size = New System.Drawing.Size(244, 21)
         Me.rdbFecha.TabIndex = 3
@@ -355,9 +355,9 @@ Partial Class FrmRptIng21
         Me.grb03.Controls.Add(Me.btnAgregaTodo)
         Me.grb03.Controls.Add(Me.btnAgregaUno)
         Me.grb03.Controls.Add(Me.Panel32)
-        Me.grb03.Location = New System.Drawing.Point(5, 5)
+        Me.grb03.Location = New System.Drawing.Point(392, 75)
         Me.grb03.Name = "grb03"
-        Me.grb03.Size = New System.Drawing.Size(1208, 401)
+        Me.grb03.Size = New System.Drawing.Size(815, 280)
         Me.grb03.TabIndex = 192
         Me.grb03.TabStop = False
         '
@@ -454,7 +454,7 @@ Partial Class FrmRptIng21
         DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDestino.DefaultCellStyle = DataGridViewCellStyle6
-        Me.dgvDestino.Location = New System.Drawing.Point(823, 10)
+        Me.dgvDestino.Location = New System.Drawing.Point(435, 35)
         Me.dgvDestino.Name = "dgvDestino"
         Me.dgvDestino.ReadOnly = True
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
@@ -467,7 +467,7 @@ Partial Class FrmRptIng21
         Me.dgvDestino.RowHeadersDefaultCellStyle = DataGridViewCellStyle7
         Me.dgvDestino.RowHeadersVisible = False
         Me.dgvDestino.RowHeadersWidth = 30
-        Me.dgvDestino.Size = New System.Drawing.Size(375, 300)
+        Me.dgvDestino.Size = New System.Drawing.Size(370, 235)
         Me.dgvDestino.TabIndex = 104
         '
         'DataGridViewTextBoxColumn12
@@ -512,7 +512,7 @@ Partial Class FrmRptIng21
         DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvFuente.DefaultCellStyle = DataGridViewCellStyle9
-        Me.dgvFuente.Location = New System.Drawing.Point(7, 11)
+        Me.dgvFuente.Location = New System.Drawing.Point(7, 35)
         Me.dgvFuente.Name = "dgvFuente"
         Me.dgvFuente.ReadOnly = True
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
@@ -526,7 +526,7 @@ Partial Class FrmRptIng21
         Me.dgvFuente.RowHeadersVisible = False
         Me.dgvFuente.RowHeadersWidth = 30
         Me.dgvFuente.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.dgvFuente.Size = New System.Drawing.Size(736, 378)
+        Me.dgvFuente.Size = New System.Drawing.Size(350, 235)
         Me.dgvFuente.TabIndex = 101
         '
         'DataGridViewTextBoxColumn10
@@ -547,7 +547,7 @@ Partial Class FrmRptIng21
         'btnRegresaTodo
         '
         Me.btnRegresaTodo.Image = CType(resources.GetObject("btnRegresaTodo.Image"), System.Drawing.Image)
-        Me.btnRegresaTodo.Location = New System.Drawing.Point(749, 169)
+        Me.btnRegresaTodo.Location = New System.Drawing.Point(365, 210)
         Me.btnRegresaTodo.Name = "btnRegresaTodo"
         Me.btnRegresaTodo.Size = New System.Drawing.Size(63, 42)
         Me.btnRegresaTodo.TabIndex = 139
@@ -556,7 +556,7 @@ Partial Class FrmRptIng21
         'btnRegresaUno
         '
         Me.btnRegresaUno.Image = CType(resources.GetObject("btnRegresaUno.Image"), System.Drawing.Image)
-        Me.btnRegresaUno.Location = New System.Drawing.Point(749, 118)
+        Me.btnRegresaUno.Location = New System.Drawing.Point(365, 160)
         Me.btnRegresaUno.Name = "btnRegresaUno"
         Me.btnRegresaUno.Size = New System.Drawing.Size(63, 42)
         Me.btnRegresaUno.TabIndex = 128
@@ -565,7 +565,7 @@ Partial Class FrmRptIng21
         'btnAgregaTodo
         '
         Me.btnAgregaTodo.Image = CType(resources.GetObject("btnAgregaTodo.Image"), System.Drawing.Image)
-        Me.btnAgregaTodo.Location = New System.Drawing.Point(749, 64)
+        Me.btnAgregaTodo.Location = New System.Drawing.Point(365, 110)
         Me.btnAgregaTodo.Name = "btnAgregaTodo"
         Me.btnAgregaTodo.Size = New System.Drawing.Size(63, 42)
         Me.btnAgregaTodo.TabIndex = 124
@@ -574,7 +574,7 @@ Partial Class FrmRptIng21
         'btnAgregaUno
         '
         Me.btnAgregaUno.Image = CType(resources.GetObject("btnAgregaUno.Image"), System.Drawing.Image)
-        Me.btnAgregaUno.Location = New System.Drawing.Point(749, 13)
+        Me.btnAgregaUno.Location = New System.Drawing.Point(365, 60)
         Me.btnAgregaUno.Name = "btnAgregaUno"
         Me.btnAgregaUno.Size = New System.Drawing.Size(63, 42)
         Me.btnAgregaUno.TabIndex = 109
@@ -582,14 +582,14 @@ Partial Class FrmRptIng21
         '
         'Panel32
         '
-        Me.Panel32.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel32.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel32.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel32.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel32.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel32.Controls.Add(Me.rdbLibre)
-        Me.Panel32.Location = New System.Drawing.Point(-1, 0)
+        Me.Panel32.Location = New System.Drawing.Point(0, 0)
         Me.Panel32.Name = "Panel32"
-        Me.Panel32.Size = New System.Drawing.Size(1210, 31)
+        Me.Panel32.Size = New System.Drawing.Size(815, 31)
         Me.Panel32.TabIndex = 1
         '
         'rdbLibre
@@ -690,9 +690,9 @@ Partial Class FrmRptIng21
         Me.grbproceso.Controls.Add(Me.grb03)
         Me.grbproceso.Controls.Add(Me.grb02)
         Me.grbproceso.Controls.Add(Me.grb01)
-        Me.grbproceso.Location = New System.Drawing.Point(-149, 63)
+        Me.grbproceso.Location = New System.Drawing.Point(0, 63)
         Me.grbproceso.Name = "grbproceso"
-        Me.grbproceso.Size = New System.Drawing.Size(1218, 410)
+        Me.grbproceso.Size = New System.Drawing.Size(1213, 365)
         Me.grbproceso.TabIndex = 203
         Me.grbproceso.TabStop = False
         '

@@ -306,7 +306,7 @@ Public Class FrmRpEst02
                         ' against the numeric range.
                         sCond = "WHERE padre='0' and Val(Str(orden) + SUBSTR(folio, 2))  between " + ordenI + " and " + ordenF + " order by orden,folio,tipodoc"
                     Else
-                        sCond = "WHERE padre='0' and str(orden) + SUBSTRING(folio,2,LEN(folio))  between " + ordenI + " and " + ordenF + " order by orden,folio,tipodoc"
+                        sCond = "WHERE padre='0' and orden between " + ordenI + " and " + ordenF + " order by orden,folio,tipodoc"
                     End If
 
                 End If
@@ -507,8 +507,7 @@ Public Class FrmRpEst02
                     estatus2 = "Inactiva"
                 End If
 
-                ' The date is always written as MM/dd/yyyy, whatever the machine's culture.
-                dgvReporte.Rows.Add(Tabla(x)(0), fechaPedido.ToString("MM/dd/yyyy"), Tabla(x)(3), Tabla(x)(4), Tabla(x)(5), Tabla(x)(6), estatus1, estatus2)
+                dgvReporte.Rows.Add(Tabla(x)(0), fechaPedido, Tabla(x)(3), Tabla(x)(4), Tabla(x)(5), Tabla(x)(6), estatus1, estatus2)
             Next
             ' dgvReporte stays hidden and only feeds the export.
             If dgvReporte.RowCount > 0 Then

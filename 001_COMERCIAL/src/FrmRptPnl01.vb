@@ -112,10 +112,9 @@ Public Class FrmRptPnl01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dtsFolio = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(planea_produccion.tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(planea_produccion.tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) as folio,ident", "planea_produccion INNER JOIN seguimiento ON (planea_produccion.orden=seguimiento.cfolio AND planea_produccion.tipodoc=seguimiento.tipodoc)", "WHERE seccion=1 AND padre='0' AND seguimiento.estado>=21 and " & sVigentes & " ORDER BY orden,folio,planea_produccion.tipodoc", 0).Tables(0)
                 Else
-                    ' Only this branch limits the end list to folios at or above the start folio;
-                    ' the AdminPAQ branch lists every order. The first character of folio is
-                    ' dropped before it is joined to orden.
-                    dtsFolio = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc is NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(planea_produccion.tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(planea_produccion.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ident", "planea_produccion INNER JOIN seguimiento ON (planea_produccion.orden=seguimiento.cfolio AND planea_produccion.tipodoc=seguimiento.tipodoc)", "WHERE seccion=1 AND padre='0' AND seguimiento.estado>=21 and " & sVigentes & " and ltrim(rtrim(str(orden,50))) + ltrim(rtrim( SUBSTRING(folio,2,len(folio))))>=" & FolioNumerico(sFolio) & " ORDER BY orden,folio,planea_produccion.tipodoc", 0).Tables(0)
+                    ' Only this branch limits the end list to orders at or above the start order;
+                    ' the AdminPAQ branch lists every order.
+                    dtsFolio = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc is NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(planea_produccion.tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(planea_produccion.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ident", "planea_produccion INNER JOIN seguimiento ON (planea_produccion.orden=seguimiento.cfolio AND planea_produccion.tipodoc=seguimiento.tipodoc)", "WHERE seccion=1 AND padre='0' AND seguimiento.estado>=21 and " & sVigentes & " and orden>=" & FolioNumerico(sFolio) & " ORDER BY orden,folio,planea_produccion.tipodoc", 0).Tables(0)
                 End If
                 cmbFolioFin.DataSource = dtsFolio
                 ' With an empty result, setting SelectedIndex to 0 throws; the Catch shows the
@@ -163,8 +162,7 @@ Public Class FrmRptPnl01
                     Else
                         sFolioIni = FolioNumerico(sFolioIni)
                         sFolioFin = FolioNumerico(sFolioFin)
-                        ' AdminPAQ takes SUBSTR; the other database takes SUBSTRING.
-                        sCadena = "WHERE seccion<=2 and " & sVigente & " AND (ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(folio,2,len(folio))))>=" & sFolioIni & " and ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(folio,2,len(folio))))<=" & sFolioFin & ")"
+                        sCadena = "WHERE seccion<=2 and " & sVigente & " AND (orden>=" & sFolioIni & " and orden<=" & sFolioFin & ")"
                     End If
                 End If
             Else
@@ -454,7 +452,7 @@ Public Class FrmRptPnl01
                     Hoja.Range(Hoja.Cells(renglon, col + (DgvReporte.ColumnCount - 2)), Hoja.Cells(renglon, col)).Interior.Color = ColorTranslator.ToWin32(Color.SteelBlue)
                     Hoja.Range(Hoja.Cells(renglon, col + (DgvReporte.ColumnCount - 4)), Hoja.Cells(renglon, col)).BorderAround(, Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin, Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic)
                     renglon += 1
-                    For ci As Integer = 1 To DgvReporte.ColumnCount - 3 Step 1
+                    For ci As Integer = 1 To DgvReporte.ColumnCount - 1 Step 1
                         Hoja.Cells(renglon, ci) = DgvReporte.Columns(ci).HeaderText
                     Next
                     sKey = DgvReporte(0, i).Value

@@ -11,7 +11,7 @@ Partial Public Class FrmRptIng24
         If rdbFolio.Checked = True Then
 
             'ocultamos las variables que no se usan 
-            Me.estadoControl(False, True, True, True, False, False, False, False, False, False)
+            Me.estadoControl(True, True, False, False, False, False, False, False, False, False)
 
             ' Clearing another option re-enters its handler, which then does nothing since its
             ' Checked is False.
@@ -25,7 +25,7 @@ Partial Public Class FrmRptIng24
         If rdbFecha.Checked = True Then
 
             'ocultamos las variables que no se usan 
-            Me.estadoControl(False, False, False, False, True, True, True, True, True, True)
+            Me.estadoControl(False, False, True, True, False, False, False, False, False, False)
 
             rdbFolio.Checked = False
             rdbLibre.Checked = False
@@ -37,7 +37,7 @@ Partial Public Class FrmRptIng24
         If rdbLibre.Checked = True Then
 
             'ocultamos las variables que no se usan 
-            Me.estadoControl(False, False, False, True, False, False, False, False, False, False)
+            Me.estadoControl(False, False, False, False, True, True, True, True, True, True)
 
             rdbFolio.Checked = False
             rdbFecha.Checked = False

@@ -36,10 +36,10 @@ Partial Public Class FrmRptIng24
             Dim finEsp As String = sFolFin.Substring(0, sFolFin.IndexOf(","))
             Dim finOrd As String = sFolFin.Substring(sFolFin.IndexOf(",") + 1)
 
-            If inicEsp And inicOrd = finEsp And finOrd Then 'Igual orden sin espacio
-                sCondicion = "WHERE planea_produccion.seccion=1 AND planea_produccion.padre='0' AND seguimiento.estado >= 21 AND planea_produccion.ident =" & inicEsp & ""
+            If inicEsp = finEsp And inicOrd = finOrd Then 'Igual orden sin espacio
+                sCondicion = "WHERE planea_produccion.seccion=1 AND planea_produccion.padre='0' AND seguimiento.estado >= 21 AND planea_produccion.orden =" & inicEsp & ""
             Else 'Diferente Orden sin espacio
-                sCondicion = "WHERE planea_produccion.seccion=1 AND planea_produccion.padre='0' AND seguimiento.estado >= 21 AND (planea_produccion.ident >= " & inicEsp & " and planea_produccion.ident <= " & finEsp & ")"
+                sCondicion = "WHERE planea_produccion.seccion=1 AND planea_produccion.padre='0' AND seguimiento.estado >= 21 AND (planea_produccion.orden >= " & inicEsp & " and planea_produccion.orden <= " & finEsp & ")"
             End If
         ElseIf rdbFecha.Checked = True Then
             'Inicializar Fechas

@@ -18,6 +18,7 @@ Partial Public Class FrmRptDsj03
             Dim dtg As New System.Windows.Forms.DataGridView
             'inicializacion de columnas del reporte
             Dim contColumnas As Integer
+            ponerEncabezado()
             ' Copying the header text and visibility of every dgvReporte column keeps the hidden
             ' grid's column indexes equal to the report's. Indexes up to 20 are used below, so
             ' dgvReporte needs at least 21 columns.
@@ -28,7 +29,6 @@ Partial Public Class FrmRptDsj03
                 Columna.Visible = dgvReporte.Columns(contColumnas).Visible
                 dtg.Columns.Add(Columna)
             Next contColumnas
-            ponerEncabezado()
             ' Swapping the fields themselves lets either range be entered in either order, for
             ' example 30..10 becomes 10..30. The swapped values stay in the fields after the
             ' report.
@@ -324,7 +324,7 @@ Partial Public Class FrmRptDsj03
 
                     ' Must run before the column 19 and 20 updates below, which read this row's
                     ' columns 17 and 19.
-                    Me.ponerCantidad(iRenctd, dt.AsEnumerable()(Fila)(6).ToString.Trim, Q1, dt.AsEnumerable()(Fila)(7).ToString.Trim, dt.AsEnumerable()(Fila)(12).ToString.Trim, dtg)
+                    Me.ponerCantidad(iRenctd, dt.AsEnumerable()(Fila)(10).ToString.Trim, Q1, dt.AsEnumerable()(Fila)(11).ToString.Trim, dt.AsEnumerable()(Fila)(9).ToString.Trim, dtg)
                     dtg(19, iRenctd).Value = FormatNumber(CDbl(dtg(19, iRenctd).Value + iImporte), OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
                     sCol(19) = FormatNumber(iImporte, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
                     ' Column 20 = column 17 × column 19, for example 2.5 × 40 = 100. The grid uses

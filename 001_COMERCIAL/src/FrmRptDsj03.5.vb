@@ -5,14 +5,14 @@ Partial Public Class FrmRptDsj03
     Inherits System.Windows.Forms.Form
 
     Private Sub ponerCantidad(iPos As Integer, idAct As Integer, dFecha As Date, iIdOper As Integer, iTipoMues As Byte, dgvRep2 As DataGridView)
-        Dim i As Integer = 2
+        Dim i As Integer = 6
         Dim sDiaC As Integer
         Dim Cant As Double
 
-        ' Walks grid columns 2 to 32, one per day, advancing dFecha by one day per column. A
+        ' Walks the seven day columns 6 to 12, one per day, advancing dFecha by one day per column. A
         ' column gets a count only when its header text equals the weekday name of the running
         ' date. Other columns are set to zero only if they are still empty.
-        Do While i < 33
+        Do While i < 13
             ' With FirstDayOfWeek 2 (Monday), Weekday returns 1 for Monday through 7 for Sunday,
             ' so sDia(0) must hold Monday's header text.
             sDiaC = Weekday(dFecha, 2)
@@ -77,10 +77,10 @@ Partial Public Class FrmRptDsj03
             Dim sDiaC As Integer
             Dim sFechaE As Date
 
-            ' Column i+4 is labelled with the weekday of the start date plus i days. For example,
-            ' i = 2 labels column 6 with the weekday two days after the chosen date.
-            Do While i < 33
-                sFechaE = DateAdd(DateInterval.Day, i, dtpFechaI.Value)
+            ' Column i+4 (the day columns 6 to 12) is labelled with the weekday of the start date
+            ' plus i-2 days. For example, i = 2 labels column 6 with the chosen date's weekday.
+            Do While i < 9
+                sFechaE = DateAdd(DateInterval.Day, i - 2, dtpFechaI.Value)
                 sDiaC = Weekday(sFechaE, 2)
 
                 If sDiaC = 8 Then

@@ -145,9 +145,9 @@ Partial Class FrmRptDsj03
         Me.PnlRango.Controls.Add(Me.grb01)
         Me.PnlRango.Controls.Add(Me.grb02)
         Me.PnlRango.Controls.Add(Me.Panel13)
-        Me.PnlRango.Location = New System.Drawing.Point(-2, -5)
+        Me.PnlRango.Location = New System.Drawing.Point(0, 0)
         Me.PnlRango.Name = "PnlRango"
-        Me.PnlRango.Size = New System.Drawing.Size(1188, 136)
+        Me.PnlRango.Size = New System.Drawing.Size(1186, 136)
         Me.PnlRango.TabIndex = 1
         '
         'grb03
@@ -173,7 +173,7 @@ Partial Class FrmRptDsj03
         Me.grb03.Controls.Add(Me.Panel32)
         Me.grb03.Location = New System.Drawing.Point(259, 25)
         Me.grb03.Name = "grb03"
-        Me.grb03.Size = New System.Drawing.Size(403, 104)
+        Me.grb03.Size = New System.Drawing.Size(520, 104)
         Me.grb03.TabIndex = 22
         Me.grb03.TabStop = False
         '
@@ -181,9 +181,9 @@ Partial Class FrmRptDsj03
         '
         Me.btnProc2.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProc2.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.btnProc2.Location = New System.Drawing.Point(13, 60)
+        Me.btnProc2.Location = New System.Drawing.Point(470, 75)
         Me.btnProc2.Name = "btnProc2"
-        Me.btnProc2.Size = New System.Drawing.Size(42, 25)
+        Me.btnProc2.Size = New System.Drawing.Size(42, 22)
         Me.btnProc2.TabIndex = 18
         Me.btnProc2.Text = " F3"
         Me.btnProc2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -192,9 +192,9 @@ Partial Class FrmRptDsj03
         'Panel5
         '
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel5.Location = New System.Drawing.Point(161, 82)
+        Me.Panel5.Location = New System.Drawing.Point(146, 94)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(240, 17)
+        Me.Panel5.Size = New System.Drawing.Size(318, 1)
         Me.Panel5.TabIndex = 16
         '
         'txtDesProc2
@@ -203,17 +203,17 @@ Partial Class FrmRptDsj03
         Me.txtDesProc2.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDesProc2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtDesProc2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDesProc2.Location = New System.Drawing.Point(162, 83)
+        Me.txtDesProc2.Location = New System.Drawing.Point(146, 80)
         Me.txtDesProc2.Name = "txtDesProc2"
-        Me.txtDesProc2.Size = New System.Drawing.Size(234, 13)
+        Me.txtDesProc2.Size = New System.Drawing.Size(318, 13)
         Me.txtDesProc2.TabIndex = 21
         '
         'Panel6
         '
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(60, 82)
+        Me.Panel6.Location = New System.Drawing.Point(46, 94)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(95, 17)
+        Me.Panel6.Size = New System.Drawing.Size(93, 1)
         Me.Panel6.TabIndex = 3
         '
         'Label6
@@ -222,7 +222,7 @@ Partial Class FrmRptDsj03
         Me.Label6.BackColor = System.Drawing.Color.Transparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label6.Location = New System.Drawing.Point(12, 84)
+        Me.Label6.Location = New System.Drawing.Point(5, 82)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(24, 13)
         Me.Label6.TabIndex = 2
@@ -234,7 +234,7 @@ Partial Class FrmRptDsj03
         Me.txtCodProc2.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodProc2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodProc2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodProc2.Location = New System.Drawing.Point(61, 83)
+        Me.txtCodProc2.Location = New System.Drawing.Point(46, 80)
         Me.txtCodProc2.Name = "txtCodProc2"
         Me.txtCodProc2.Size = New System.Drawing.Size(93, 13)
         Me.txtCodProc2.TabIndex = 17
@@ -243,9 +243,9 @@ Partial Class FrmRptDsj03
         '
         Me.btnProc1.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProc1.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.btnProc1.Location = New System.Drawing.Point(13, 36)
+        Me.btnProc1.Location = New System.Drawing.Point(470, 47)
         Me.btnProc1.Name = "btnProc1"
-        Me.btnProc1.Size = New System.Drawing.Size(42, 25)
+        Me.btnProc1.Size = New System.Drawing.Size(42, 22)
         Me.btnProc1.TabIndex = 15
         Me.btnProc1.Text = " F3"
         Me.btnProc1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -254,9 +254,9 @@ Partial Class FrmRptDsj03
         'Panel7
         '
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(160, 58)
+        Me.Panel7.Location = New System.Drawing.Point(146, 66)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(240, 17)
+        Me.Panel7.Size = New System.Drawing.Size(318, 1)
         Me.Panel7.TabIndex = 13
         '
         'txtDesProc1
@@ -265,17 +265,17 @@ Partial Class FrmRptDsj03
         Me.txtDesProc1.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDesProc1.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtDesProc1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDesProc1.Location = New System.Drawing.Point(161, 59)
+        Me.txtDesProc1.Location = New System.Drawing.Point(146, 52)
         Me.txtDesProc1.Name = "txtDesProc1"
-        Me.txtDesProc1.Size = New System.Drawing.Size(234, 13)
+        Me.txtDesProc1.Size = New System.Drawing.Size(318, 13)
         Me.txtDesProc1.TabIndex = 18
         '
         'Panel8
         '
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(60, 58)
+        Me.Panel8.Location = New System.Drawing.Point(46, 66)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(95, 17)
+        Me.Panel8.Size = New System.Drawing.Size(93, 1)
         Me.Panel8.TabIndex = 4
         '
         'Label7
@@ -284,7 +284,7 @@ Partial Class FrmRptDsj03
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(12, 60)
+        Me.Label7.Location = New System.Drawing.Point(5, 54)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(43, 13)
         Me.Label7.TabIndex = 1
@@ -296,7 +296,7 @@ Partial Class FrmRptDsj03
         Me.txtCodProc1.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodProc1.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodProc1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodProc1.Location = New System.Drawing.Point(61, 59)
+        Me.txtCodProc1.Location = New System.Drawing.Point(46, 52)
         Me.txtCodProc1.Name = "txtCodProc1"
         Me.txtCodProc1.Size = New System.Drawing.Size(93, 13)
         Me.txtCodProc1.TabIndex = 17
@@ -304,7 +304,7 @@ Partial Class FrmRptDsj03
         'RadioButton1
         '
         Me.RadioButton1.AutoSize = True
-        Me.RadioButton1.Location = New System.Drawing.Point(185, 13)
+        Me.RadioButton1.Location = New System.Drawing.Point(155, 22)
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(61, 17)
         Me.RadioButton1.TabIndex = 9
@@ -315,7 +315,7 @@ Partial Class FrmRptDsj03
         '
         Me.rdbCostoMovimiento.AutoSize = True
         Me.rdbCostoMovimiento.Checked = True
-        Me.rdbCostoMovimiento.Location = New System.Drawing.Point(102, 13)
+        Me.rdbCostoMovimiento.Location = New System.Drawing.Point(85, 22)
         Me.rdbCostoMovimiento.Name = "rdbCostoMovimiento"
         Me.rdbCostoMovimiento.Size = New System.Drawing.Size(64, 17)
         Me.rdbCostoMovimiento.TabIndex = 6
@@ -326,7 +326,7 @@ Partial Class FrmRptDsj03
         'rdbUltimoCosto
         '
         Me.rdbUltimoCosto.AutoSize = True
-        Me.rdbUltimoCosto.Location = New System.Drawing.Point(300, 38)
+        Me.rdbUltimoCosto.Location = New System.Drawing.Point(390, 22)
         Me.rdbUltimoCosto.Name = "rdbUltimoCosto"
         Me.rdbUltimoCosto.Size = New System.Drawing.Size(53, 17)
         Me.rdbUltimoCosto.TabIndex = 33
@@ -336,7 +336,7 @@ Partial Class FrmRptDsj03
         'rdbPromedio
         '
         Me.rdbPromedio.AutoSize = True
-        Me.rdbPromedio.Location = New System.Drawing.Point(301, 13)
+        Me.rdbPromedio.Location = New System.Drawing.Point(225, 22)
         Me.rdbPromedio.Name = "rdbPromedio"
         Me.rdbPromedio.Size = New System.Drawing.Size(77, 17)
         Me.rdbPromedio.TabIndex = 31
@@ -346,7 +346,7 @@ Partial Class FrmRptDsj03
         'rdbCostoSistema
         '
         Me.rdbCostoSistema.AutoSize = True
-        Me.rdbCostoSistema.Location = New System.Drawing.Point(12, 13)
+        Me.rdbCostoSistema.Location = New System.Drawing.Point(5, 22)
         Me.rdbCostoSistema.Name = "rdbCostoSistema"
         Me.rdbCostoSistema.Size = New System.Drawing.Size(75, 17)
         Me.rdbCostoSistema.TabIndex = 1
@@ -356,7 +356,7 @@ Partial Class FrmRptDsj03
         'rdbEstandar
         '
         Me.rdbEstandar.AutoSize = True
-        Me.rdbEstandar.Location = New System.Drawing.Point(13, 38)
+        Me.rdbEstandar.Location = New System.Drawing.Point(310, 22)
         Me.rdbEstandar.Name = "rdbEstandar"
         Me.rdbEstandar.Size = New System.Drawing.Size(73, 17)
         Me.rdbEstandar.TabIndex = 5
@@ -365,16 +365,16 @@ Partial Class FrmRptDsj03
         '
         'Panel32
         '
-        Me.Panel32.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel32.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel32.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel32.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel32.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel32.Controls.Add(Me.CheckBox2)
         Me.Panel32.Controls.Add(Me.Label8)
         Me.Panel32.Controls.Add(Me.Label1)
-        Me.Panel32.Location = New System.Drawing.Point(9, 0)
+        Me.Panel32.Location = New System.Drawing.Point(1, 0)
         Me.Panel32.Name = "Panel32"
-        Me.Panel32.Size = New System.Drawing.Size(384, 17)
+        Me.Panel32.Size = New System.Drawing.Size(518, 20)
         Me.Panel32.TabIndex = 18
         '
         'CheckBox2
@@ -382,9 +382,9 @@ Partial Class FrmRptDsj03
         Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
         Me.CheckBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CheckBox2.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.CheckBox2.Location = New System.Drawing.Point(356, 2)
+        Me.CheckBox2.Location = New System.Drawing.Point(3, 2)
         Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Size = New System.Drawing.Size(26, 13)
+        Me.CheckBox2.Size = New System.Drawing.Size(20, 13)
         Me.CheckBox2.TabIndex = 2
         Me.CheckBox2.Text = "Rango por Proceso"
         Me.CheckBox2.UseVisualStyleBackColor = True
@@ -394,9 +394,9 @@ Partial Class FrmRptDsj03
         Me.Label8.BackColor = System.Drawing.Color.Transparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.Label8.Location = New System.Drawing.Point(129, 5)
+        Me.Label8.Location = New System.Drawing.Point(25, 1)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(121, 13)
+        Me.Label8.Size = New System.Drawing.Size(150, 18)
         Me.Label8.TabIndex = 16
         Me.Label8.Text = "Rango por Proceso"
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -406,7 +406,7 @@ Partial Class FrmRptDsj03
         Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.Label1.Location = New System.Drawing.Point(27, 2)
+        Me.Label1.Location = New System.Drawing.Point(150, 2)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(211, 13)
         Me.Label1.TabIndex = 2
@@ -437,9 +437,9 @@ Partial Class FrmRptDsj03
         '
         Me.btnOper2.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnOper2.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.btnOper2.Location = New System.Drawing.Point(5, 59)
+        Me.btnOper2.Location = New System.Drawing.Point(213, 57)
         Me.btnOper2.Name = "btnOper2"
-        Me.btnOper2.Size = New System.Drawing.Size(39, 25)
+        Me.btnOper2.Size = New System.Drawing.Size(33, 22)
         Me.btnOper2.TabIndex = 15
         Me.btnOper2.Text = " F3"
         Me.btnOper2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -448,9 +448,9 @@ Partial Class FrmRptDsj03
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(153, 81)
+        Me.Panel1.Location = New System.Drawing.Point(111, 76)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(87, 17)
+        Me.Panel1.Size = New System.Drawing.Size(98, 1)
         Me.Panel1.TabIndex = 13
         '
         'txtDesOper2
@@ -459,17 +459,17 @@ Partial Class FrmRptDsj03
         Me.txtDesOper2.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDesOper2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtDesOper2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDesOper2.Location = New System.Drawing.Point(47, 84)
+        Me.txtDesOper2.Location = New System.Drawing.Point(111, 62)
         Me.txtDesOper2.Name = "txtDesOper2"
-        Me.txtDesOper2.Size = New System.Drawing.Size(196, 13)
+        Me.txtDesOper2.Size = New System.Drawing.Size(98, 13)
         Me.txtDesOper2.TabIndex = 21
         '
         'Panel2
         '
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Location = New System.Drawing.Point(47, 81)
+        Me.Panel2.Location = New System.Drawing.Point(46, 76)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(102, 1)
+        Me.Panel2.Size = New System.Drawing.Size(60, 1)
         Me.Panel2.TabIndex = 3
         '
         'Label5
@@ -478,7 +478,7 @@ Partial Class FrmRptDsj03
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label5.Location = New System.Drawing.Point(12, 85)
+        Me.Label5.Location = New System.Drawing.Point(5, 64)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(24, 13)
         Me.Label5.TabIndex = 2
@@ -490,18 +490,18 @@ Partial Class FrmRptDsj03
         Me.txtCodOpe2.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodOpe2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodOpe2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodOpe2.Location = New System.Drawing.Point(48, 84)
+        Me.txtCodOpe2.Location = New System.Drawing.Point(46, 62)
         Me.txtCodOpe2.Name = "txtCodOpe2"
-        Me.txtCodOpe2.Size = New System.Drawing.Size(100, 13)
+        Me.txtCodOpe2.Size = New System.Drawing.Size(60, 13)
         Me.txtCodOpe2.TabIndex = 17
         '
         'btnOper1
         '
         Me.btnOper1.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnOper1.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.btnOper1.Location = New System.Drawing.Point(5, 37)
+        Me.btnOper1.Location = New System.Drawing.Point(213, 25)
         Me.btnOper1.Name = "btnOper1"
-        Me.btnOper1.Size = New System.Drawing.Size(42, 25)
+        Me.btnOper1.Size = New System.Drawing.Size(33, 22)
         Me.btnOper1.TabIndex = 14
         Me.btnOper1.Text = " F3"
         Me.btnOper1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -510,9 +510,9 @@ Partial Class FrmRptDsj03
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(153, 59)
+        Me.Panel4.Location = New System.Drawing.Point(111, 44)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(87, 1)
+        Me.Panel4.Size = New System.Drawing.Size(98, 1)
         Me.Panel4.TabIndex = 12
         '
         'txtDesOper1
@@ -521,17 +521,17 @@ Partial Class FrmRptDsj03
         Me.txtDesOper1.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDesOper1.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtDesOper1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDesOper1.Location = New System.Drawing.Point(154, 60)
+        Me.txtDesOper1.Location = New System.Drawing.Point(111, 30)
         Me.txtDesOper1.Name = "txtDesOper1"
-        Me.txtDesOper1.Size = New System.Drawing.Size(85, 13)
+        Me.txtDesOper1.Size = New System.Drawing.Size(98, 13)
         Me.txtDesOper1.TabIndex = 18
         '
         'Panel3
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Location = New System.Drawing.Point(47, 58)
+        Me.Panel3.Location = New System.Drawing.Point(46, 44)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(102, 17)
+        Me.Panel3.Size = New System.Drawing.Size(60, 1)
         Me.Panel3.TabIndex = 4
         '
         'Label3
@@ -540,7 +540,7 @@ Partial Class FrmRptDsj03
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label3.Location = New System.Drawing.Point(12, 60)
+        Me.Label3.Location = New System.Drawing.Point(5, 32)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(43, 13)
         Me.Label3.TabIndex = 1
@@ -552,21 +552,21 @@ Partial Class FrmRptDsj03
         Me.txtCodOpe1.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodOpe1.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodOpe1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodOpe1.Location = New System.Drawing.Point(48, 60)
+        Me.txtCodOpe1.Location = New System.Drawing.Point(46, 30)
         Me.txtCodOpe1.Name = "txtCodOpe1"
-        Me.txtCodOpe1.Size = New System.Drawing.Size(100, 13)
+        Me.txtCodOpe1.Size = New System.Drawing.Size(60, 13)
         Me.txtCodOpe1.TabIndex = 17
         '
         'Panel30
         '
-        Me.Panel30.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel30.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel30.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel30.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel30.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel30.Controls.Add(Me.CheckBox1)
-        Me.Panel30.Location = New System.Drawing.Point(1, 40)
+        Me.Panel30.Location = New System.Drawing.Point(1, 0)
         Me.Panel30.Name = "Panel30"
-        Me.Panel30.Size = New System.Drawing.Size(242, 17)
+        Me.Panel30.Size = New System.Drawing.Size(248, 20)
         Me.Panel30.TabIndex = 19
         '
         'CheckBox1
@@ -574,9 +574,9 @@ Partial Class FrmRptDsj03
         Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
         Me.CheckBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CheckBox1.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.CheckBox1.Location = New System.Drawing.Point(217, 1)
+        Me.CheckBox1.Location = New System.Drawing.Point(3, 1)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(26, 15)
+        Me.CheckBox1.Size = New System.Drawing.Size(200, 18)
         Me.CheckBox1.TabIndex = 3
         Me.CheckBox1.Text = "Rango por Operario"
         Me.CheckBox1.UseVisualStyleBackColor = True
@@ -588,9 +588,9 @@ Partial Class FrmRptDsj03
         Me.grb02.Controls.Add(Me.dtpFechaF)
         Me.grb02.Controls.Add(Me.dtpFechaI)
         Me.grb02.Controls.Add(Me.Panel31)
-        Me.grb02.Location = New System.Drawing.Point(668, 26)
+        Me.grb02.Location = New System.Drawing.Point(785, 26)
         Me.grb02.Name = "grb02"
-        Me.grb02.Size = New System.Drawing.Size(395, 103)
+        Me.grb02.Size = New System.Drawing.Size(300, 103)
         Me.grb02.TabIndex = 21
         Me.grb02.TabStop = False
         '
@@ -600,7 +600,7 @@ Partial Class FrmRptDsj03
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(190, 61)
+        Me.Label21.Location = New System.Drawing.Point(10, 64)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(24, 13)
         Me.Label21.TabIndex = 20
@@ -612,7 +612,7 @@ Partial Class FrmRptDsj03
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(15, 40)
+        Me.Label20.Location = New System.Drawing.Point(10, 34)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(43, 13)
         Me.Label20.TabIndex = 19
@@ -620,30 +620,32 @@ Partial Class FrmRptDsj03
         '
         'dtpFechaF
         '
+        Me.dtpFechaF.CustomFormat = "dd/MM/yyyy"
         Me.dtpFechaF.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpFechaF.Location = New System.Drawing.Point(266, 58)
+        Me.dtpFechaF.Location = New System.Drawing.Point(60, 60)
         Me.dtpFechaF.Name = "dtpFechaF"
         Me.dtpFechaF.Size = New System.Drawing.Size(117, 20)
         Me.dtpFechaF.TabIndex = 13
         '
         'dtpFechaI
         '
+        Me.dtpFechaI.CustomFormat = "dd/MM/yyyy"
         Me.dtpFechaI.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpFechaI.Location = New System.Drawing.Point(64, 35)
+        Me.dtpFechaI.Location = New System.Drawing.Point(60, 30)
         Me.dtpFechaI.Name = "dtpFechaI"
         Me.dtpFechaI.Size = New System.Drawing.Size(117, 20)
         Me.dtpFechaI.TabIndex = 5
         '
         'Panel31
         '
-        Me.Panel31.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel31.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel31.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel31.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel31.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel31.Controls.Add(Me.Label4)
-        Me.Panel31.Location = New System.Drawing.Point(12, 0)
+        Me.Panel31.Location = New System.Drawing.Point(1, 0)
         Me.Panel31.Name = "Panel31"
-        Me.Panel31.Size = New System.Drawing.Size(370, 17)
+        Me.Panel31.Size = New System.Drawing.Size(298, 20)
         Me.Panel31.TabIndex = 1
         '
         'Label4
@@ -653,7 +655,7 @@ Partial Class FrmRptDsj03
         Me.Label4.ForeColor = System.Drawing.Color.DarkGoldenrod
         Me.Label4.Location = New System.Drawing.Point(25, 1)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(320, 13)
+        Me.Label4.Size = New System.Drawing.Size(260, 18)
         Me.Label4.TabIndex = 4
         Me.Label4.Text = "Rango por Fecha"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

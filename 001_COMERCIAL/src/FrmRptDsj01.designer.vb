@@ -173,9 +173,9 @@ Partial Class FrmRptDsj01
         'Panel12
         '
         Me.Panel12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel12.Location = New System.Drawing.Point(270, 21)
+        Me.Panel12.Location = New System.Drawing.Point(272, 47)
         Me.Panel12.Name = "Panel12"
-        Me.Panel12.Size = New System.Drawing.Size(604, 27)
+        Me.Panel12.Size = New System.Drawing.Size(600, 1)
         Me.Panel12.TabIndex = 39
         '
         'txtDesConcep
@@ -192,9 +192,9 @@ Partial Class FrmRptDsj01
         'Panel14
         '
         Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel14.Location = New System.Drawing.Point(90, 21)
+        Me.Panel14.Location = New System.Drawing.Point(92, 47)
         Me.Panel14.Name = "Panel14"
-        Me.Panel14.Size = New System.Drawing.Size(124, 27)
+        Me.Panel14.Size = New System.Drawing.Size(120, 1)
         Me.Panel14.TabIndex = 24
         '
         'Label9
@@ -318,9 +318,9 @@ Partial Class FrmRptDsj01
         'Panel10
         '
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel10.Location = New System.Drawing.Point(110, 83)
+        Me.Panel10.Location = New System.Drawing.Point(112, 109)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.Size = New System.Drawing.Size(270, 27)
+        Me.Panel10.Size = New System.Drawing.Size(266, 1)
         Me.Panel10.TabIndex = 37
         '
         'txtProcesoFin
@@ -337,9 +337,9 @@ Partial Class FrmRptDsj01
         'Panel11
         '
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(110, 53)
+        Me.Panel11.Location = New System.Drawing.Point(112, 79)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(270, 27)
+        Me.Panel11.Size = New System.Drawing.Size(266, 1)
         Me.Panel11.TabIndex = 33
         '
         'txtProcesoIni
@@ -488,9 +488,9 @@ Partial Class FrmRptDsj01
         'Panel8
         '
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(110, 83)
+        Me.Panel8.Location = New System.Drawing.Point(112, 109)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(270, 27)
+        Me.Panel8.Size = New System.Drawing.Size(266, 1)
         Me.Panel8.TabIndex = 80
         '
         'txtActividadFin
@@ -507,9 +507,9 @@ Partial Class FrmRptDsj01
         'Panel9
         '
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel9.Location = New System.Drawing.Point(110, 53)
+        Me.Panel9.Location = New System.Drawing.Point(112, 79)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(270, 27)
+        Me.Panel9.Size = New System.Drawing.Size(266, 1)
         Me.Panel9.TabIndex = 84
         '
         'txtActividadIni
@@ -633,9 +633,9 @@ Partial Class FrmRptDsj01
         'Panel7
         '
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(110, 83)
+        Me.Panel7.Location = New System.Drawing.Point(112, 109)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(270, 27)
+        Me.Panel7.Size = New System.Drawing.Size(266, 1)
         Me.Panel7.TabIndex = 86
         '
         'txtOperarioFin
@@ -652,9 +652,9 @@ Partial Class FrmRptDsj01
         'Panel6
         '
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(110, 53)
+        Me.Panel6.Location = New System.Drawing.Point(112, 79)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(270, 27)
+        Me.Panel6.Size = New System.Drawing.Size(266, 1)
         Me.Panel6.TabIndex = 79
         '
         'txtOperarioIni
@@ -918,9 +918,9 @@ Partial Class FrmRptDsj01
         'Panel15
         '
         Me.Panel15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel15.Location = New System.Drawing.Point(110, 83)
+        Me.Panel15.Location = New System.Drawing.Point(112, 109)
         Me.Panel15.Name = "Panel15"
-        Me.Panel15.Size = New System.Drawing.Size(270, 27)
+        Me.Panel15.Size = New System.Drawing.Size(266, 1)
         Me.Panel15.TabIndex = 64
         '
         'txtFolioFin
@@ -937,9 +937,9 @@ Partial Class FrmRptDsj01
         'Panel16
         '
         Me.Panel16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel16.Location = New System.Drawing.Point(110, 53)
+        Me.Panel16.Location = New System.Drawing.Point(112, 79)
         Me.Panel16.Name = "Panel16"
-        Me.Panel16.Size = New System.Drawing.Size(270, 27)
+        Me.Panel16.Size = New System.Drawing.Size(266, 1)
         Me.Panel16.TabIndex = 88
         '
         'txtFolioIni

@@ -643,9 +643,9 @@ Partial Class FrmRptIng21
         'Panel3
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Location = New System.Drawing.Point(112, 20)
+        Me.Panel3.Location = New System.Drawing.Point(114, 40)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(118, 20)
+        Me.Panel3.Size = New System.Drawing.Size(114, 1)
         Me.Panel3.TabIndex = 137
         '
         'Label3

@@ -213,9 +213,9 @@ Partial Class FrmRptIng22
         Me.btnMPIni.UseVisualStyleBackColor = True
         'Panel16
         Me.Panel16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel16.Location = New System.Drawing.Point(100, 56)
+        Me.Panel16.Location = New System.Drawing.Point(102, 73)
         Me.Panel16.Name = "Panel16"
-        Me.Panel16.Size = New System.Drawing.Size(283, 21)
+        Me.Panel16.Size = New System.Drawing.Size(278, 1)
         Me.Panel16.TabIndex = 34
         'txtMPFin
         Me.txtMPFin.BackColor = System.Drawing.SystemColors.Control
@@ -228,9 +228,9 @@ Partial Class FrmRptIng22
         Me.txtMPFin.TabIndex = 30
         'Panel17
         Me.Panel17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel17.Location = New System.Drawing.Point(100, 28)
+        Me.Panel17.Location = New System.Drawing.Point(102, 45)
         Me.Panel17.Name = "Panel17"
-        Me.Panel17.Size = New System.Drawing.Size(283, 21)
+        Me.Panel17.Size = New System.Drawing.Size(278, 1)
         Me.Panel17.TabIndex = 28
         'txtMPIni
         Me.txtMPIni.BackColor = System.Drawing.SystemColors.Control
@@ -342,9 +342,9 @@ Partial Class FrmRptIng22
         Me.btnFolioIni.UseVisualStyleBackColor = True
         'Panel1
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(100, 56)
+        Me.Panel1.Location = New System.Drawing.Point(102, 73)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(283, 21)
+        Me.Panel1.Size = New System.Drawing.Size(278, 1)
         Me.Panel1.TabIndex = 13
         'txtFolioFin
         Me.txtFolioFin.BackColor = System.Drawing.SystemColors.Control
@@ -357,9 +357,9 @@ Partial Class FrmRptIng22
         Me.txtFolioFin.TabIndex = 11
         'Panel14
         Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel14.Location = New System.Drawing.Point(100, 28)
+        Me.Panel14.Location = New System.Drawing.Point(102, 45)
         Me.Panel14.Name = "Panel14"
-        Me.Panel14.Size = New System.Drawing.Size(283, 21)
+        Me.Panel14.Size = New System.Drawing.Size(278, 1)
         Me.Panel14.TabIndex = 29
         'txtFolioIni
         Me.txtFolioIni.BackColor = System.Drawing.SystemColors.Control
@@ -556,9 +556,9 @@ Partial Class FrmRptIng22
         Me.btnLoteComIni.UseVisualStyleBackColor = True
         'Panel10
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel10.Location = New System.Drawing.Point(100, 56)
+        Me.Panel10.Location = New System.Drawing.Point(102, 73)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.Size = New System.Drawing.Size(283, 21)
+        Me.Panel10.Size = New System.Drawing.Size(278, 1)
         Me.Panel10.TabIndex = 34
         'txtLoteComFin
         Me.txtLoteComFin.BackColor = System.Drawing.SystemColors.Control
@@ -571,9 +571,9 @@ Partial Class FrmRptIng22
         Me.txtLoteComFin.TabIndex = 34
         'Panel11
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(100, 28)
+        Me.Panel11.Location = New System.Drawing.Point(102, 45)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(283, 21)
+        Me.Panel11.Size = New System.Drawing.Size(278, 1)
         Me.Panel11.TabIndex = 29
         'txtLoteComIni
         Me.txtLoteComIni.BackColor = System.Drawing.SystemColors.Control
@@ -697,9 +697,9 @@ Partial Class FrmRptIng22
         Me.btnLoteProdIni.UseVisualStyleBackColor = True
         'Panel8
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(100, 56)
+        Me.Panel8.Location = New System.Drawing.Point(102, 73)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(283, 21)
+        Me.Panel8.Size = New System.Drawing.Size(278, 1)
         Me.Panel8.TabIndex = 27
         'txtLoteProdFin
         Me.txtLoteProdFin.BackColor = System.Drawing.SystemColors.Control
@@ -712,9 +712,9 @@ Partial Class FrmRptIng22
         Me.txtLoteProdFin.TabIndex = 9
         'Panel9
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel9.Location = New System.Drawing.Point(100, 28)
+        Me.Panel9.Location = New System.Drawing.Point(102, 45)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(283, 21)
+        Me.Panel9.Size = New System.Drawing.Size(278, 1)
         Me.Panel9.TabIndex = 25
         'txtLoteProdIni
         Me.txtLoteProdIni.BackColor = System.Drawing.SystemColors.Control
@@ -817,9 +817,9 @@ Partial Class FrmRptIng22
         Me.btnProdPadreIni.UseVisualStyleBackColor = True
         'Panel7
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(100, 56)
+        Me.Panel7.Location = New System.Drawing.Point(102, 73)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(283, 21)
+        Me.Panel7.Size = New System.Drawing.Size(278, 1)
         Me.Panel7.TabIndex = 29
         'txtProdPadreFin
         Me.txtProdPadreFin.BackColor = System.Drawing.SystemColors.Control
@@ -832,9 +832,9 @@ Partial Class FrmRptIng22
         Me.txtProdPadreFin.TabIndex = 11
         'Panel6
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(100, 28)
+        Me.Panel6.Location = New System.Drawing.Point(102, 45)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(283, 21)
+        Me.Panel6.Size = New System.Drawing.Size(278, 1)
         Me.Panel6.TabIndex = 28
         'txtProdPadreIni
         Me.txtProdPadreIni.BackColor = System.Drawing.SystemColors.Control

@@ -150,7 +150,7 @@ Partial Public Class FrmRptDsj01
                     incidencia = 3
                 Else
                     iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "", 4)
-                    incidencia = 5
+                    incidencia = 0
                 End If
             End If
         End If

@@ -146,8 +146,7 @@ Partial Public Class FrmRptDsj01
                                 hoja_trabajo = New Microsoft.Office.Interop.Excel.Worksheet
                                 Dim activo As String = ""
                                 exportarExcel(libros_trabajo, hoja_trabajo, activo)
-                                ' In the detail layout the Excel instance is left hidden.
-                                aplicacion.Application.Visible = False
+                                aplicacion.Application.Visible = True
                                 hoja_trabajo = Nothing
                                 libros_trabajo = Nothing
                                 aplicacion = Nothing

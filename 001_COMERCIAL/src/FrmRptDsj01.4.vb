@@ -218,14 +218,14 @@ Partial Public Class FrmRptDsj01
             txtFolioIniId.Text = sid
             ' The range is checked only when an end folio is shown. The check compares numeric
             ' ids, not codes, and an empty id counts as 0. For example, end id 5 with start id 8
-            ' is rejected. incidencia is 1 for a bad range and 3 for a valid one.
+            ' is rejected. incidencia is 1 for a bad range and 0 for a valid one.
             If txtFolioFin.Text <> "" Then
                 If CInt(IIf(txtFolioFinId.Text <> "", txtFolioFinId.Text, 0)) < CInt(IIf(txtFolioIniId.Text <> "", txtFolioIniId.Text, 0)) Then
                     iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "El folio final no puede ser menor al inicial", 1)
                     incidencia = 1
                 Else
                     iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "", 5)
-                    incidencia = 3
+                    incidencia = 0
                 End If
             End If
         End If

@@ -18,10 +18,9 @@ Partial Public Class FrmRptDsj01
     Private iclsFuncionesTK As New ClsFuncionesTK
     Private iCLSLlenaControl As New CLSLlenaControl
     ''' <summary>
-    ''' The value is fixed at construction. Keep it as it stands unless the code that reads it
-    ''' changes too.
+    ''' 0 while the chosen ranges are valid; Aceptar runs the report only then.
     ''' </summary>
-    Private incidencia As Integer = 65539
+    Private incidencia As Integer = 0
     Private sIdConcep As Integer
 
 #End Region

@@ -157,7 +157,8 @@ Public Class ConfiguracionTests
         AbreEmpresaDemo()
         OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
         Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRE")
-        Sql("INSERT INTO tbl00001tk(paterno, materno, nombre, clave, acceso, seguridad, email) VALUES ('RUIZ', '', 'LUIS', @p0, 1, 1, 'l@x.mx')", "USRE")
+        ' Con iduser propio: en la ruta SQL la forma no deja borrar al usuario 3.
+        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, email) VALUES (9601, 'RUIZ', '', 'LUIS', @p0, 1, 1, 'l@x.mx')" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF", "USRE")
         Dim avisos As New List(Of String)
         Dim t = CierraAvisos(avisos)
         Dim frm As New FrmGen07

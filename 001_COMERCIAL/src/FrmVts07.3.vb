@@ -217,7 +217,7 @@ Partial Public Class FrmVts07
 
         Panel3.Visible = False
         tsbFactura.Enabled = False
-        TsbGuardar.Enabled = OdbConnection.tipoMovimiento = "Facturas"
+        TsbGuardar.Enabled = True
         IClsLlenaControl.Mensaje(LblInfo, PictureBox2, "", 0)
         IClsLlenaControl.BloqueaControl(Me, False)
 

@@ -305,7 +305,7 @@ Partial Class FrmVts07
         Me.Panel8.Controls.Add(Me.bdi)
         Me.Panel8.Location = New System.Drawing.Point(316, 13)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(503, 171)
+        Me.Panel8.Size = New System.Drawing.Size(503, 29)
         Me.Panel8.TabIndex = 221
         '
         'bdi

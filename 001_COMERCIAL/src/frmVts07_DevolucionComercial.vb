@@ -44,7 +44,7 @@ Partial Public Class FrmVts07
 
             'obtenemos el valor de la moneda con la que se esta trabajando, para obtener el tipo de cambio (solo si es nacional)
             Me.idMoneda = Me.cmbMonedas.SelectedValue
-            Me.Panel3.Visible = True
+            Me.Panel3.Visible = False
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ' The returned text is converted to Integer when assigned. Non-numeric text throws
                 ' and lands in the Catch below, and then the background load never starts.

@@ -233,13 +233,13 @@ Public Class VentasTests
         End Try
     End Sub
 
-    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión) y arma la
-    ' remisión del embarque con el folio siguiente de ese concepto. (Guardar queda habilitado solo en
-    ' modo Facturas: así lo deja la forma al cargar.)
+    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión), arma la
+    ' remisión del embarque con el folio siguiente de ese concepto y Guardar la da de alta en el host.
     <Fact>
     Public Sub RemisionDelEmbarqueSeArmaConElFolioDelConcepto()
         AbreEmpresaDemo()
         SiembraEmbarque(9402)
+        Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=5").Rows(0)(0)
         Dim esperado As Double = CDbl(Sql("SELECT CASE WHEN COALESCE(MAX(D.CFOLIO), 0) > MAX(C.CNOFOLIO) THEN COALESCE(MAX(D.CFOLIO), 0) ELSE MAX(C.CNOFOLIO) END FROM admConceptos C LEFT JOIN admDocumentos D ON D.CIDCONCEPTODOCUMENTO=C.CIDCONCEPTODOCUMENTO WHERE C.CIDCONCEPTODOCUMENTO=5").Rows(0)(0)) + 1
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
@@ -260,12 +260,21 @@ Public Class VentasTests
                             Assert.Equal(1, partidas.RowCount)
                             Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
                             Assert.Empty(avisos)
+                            Assert.True(CType(Campo(frm, "TsbGuardar"), ToolStripButton).Enabled)
+                            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                            Pausa(1)
+                            Assert.Contains("El registro se grabo correctamente", avisos)
                             frm.Close()
                         End Sub)
+            Dim remision As DataTable = Sql("SELECT M8.CFOLIO, M10.CUNIDADES FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=5 AND M10.CIDMOVTOORIGEN=@p0", 9402)
+            Assert.Equal(1, remision.Rows.Count)
+            Assert.Equal(esperado, CDbl(remision.Rows(0)(0)))
+            Assert.Equal(5, CInt(remision.Rows(0)(1)))
         Finally
             t.Stop()
             OdbConnection.tipoMovimiento = "Facturas"
             BorraEmbarque(9402)
+            Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=5", noFolio)
         End Try
     End Sub
 

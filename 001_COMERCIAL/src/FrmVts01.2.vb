@@ -30,7 +30,7 @@ Partial Public Class FrmVts01
             ' are dropped, so the grid and arreglo hold only the matched lines.
             Dim consulta = From pedido In dtDocumento,
                                producto In dtProducto
-                           Where pedido("CIDPRODU01") = producto("CIDPRODU01")
+                           Where pedido("CIDPRODU01") = producto("CIDPRODU01") AndAlso pedido("cfolio") = folio
                            Select pedido, producto
             Dim posicion = 0
             ' This sizes arreglo to one slot per joined line, and busca fills it by grid position.
@@ -52,7 +52,11 @@ Partial Public Class FrmVts01
                     idDetalle = doctos.pedido("CIDDOCUM01").ToString
                     ' The first address row is shown as the fiscal address and the second as the
                     ' shipping address.
-                    dtDetalles = IClsDevuelveDts.DevuelveDTS("CNOMBREC01,CCOLONIA,CCIUDAD,CPAIS", "MGW10011", "WHERE CIDCATAL01=" & doctos.pedido("Cidclien01").ToString, 1).Tables(0)
+                    If sTipoSistema = "AdminPAQ" Then
+                        dtDetalles = IClsDevuelveDts.DevuelveDTS("CNOMBREC01,CCOLONIA,CCIUDAD,CPAIS", "MGW10011", "WHERE CIDCATAL01=" & doctos.pedido("Cidclien01").ToString, 1).Tables(0)
+                    Else
+                        dtDetalles = ClsFuncionesTK.ConsultaParametros("SELECT CNOMBRECALLE as CNOMBREC01,CCOLONIA,CCIUDAD,CPAIS FROM admDomicilios WHERE CIDCATALOGO=@p0", CInt(doctos.pedido("Cidclien01")))
+                    End If
                     If dtDetalles.Rows.Count = 0 Then
                         MsgBox("Debe asignar la dirección fiscal")
                         ' Leaving here means the grid, customer code and status are never filled,
@@ -87,26 +91,29 @@ Partial Public Class FrmVts01
                 DgvPedidos.Rows(posicion).Cells(6).Value = FormatNumber(doctos.pedido("Cimporte02").ToString, 3)
                 DgvPedidos.Rows(posicion).Cells(7).Value = doctos.pedido("Cretenci01").ToString
                 DgvPedidos.Rows(posicion).Cells(8).Value = FormatNumber(doctos.pedido("Cpresupt01").ToString, 3)
-                DgvPedidos.Rows(posicion).Cells(9).Value = Trim(doctos.pedido("Cimporte01").ToString)
                 Dim its = Mid(doctos.pedido("Cfechaex01").ToString, 1, 10)
                 ' 30/12/1899 is the zero date that some database tools store in place of an empty
                 ' date. Such values leave the cell blank.
                 If Mid(doctos.pedido("Cfechaex01").ToString, 1, 3) <> "" And its <> "30/12/1899" Then
                     ' This shows the 11 characters from position 5 onward, not the whole stored
                     ' text.
-                    DgvPedidos.Rows(posicion).Cells(10).Value = Mid(doctos.pedido("Cfechaex01").ToString, 5, 11)
+                    DgvPedidos.Rows(posicion).Cells(9).Value = Mid(doctos.pedido("Cfechaex01").ToString, 5, 11)
                 End If
-                DgvPedidos.Rows(posicion).Cells(11).Value = Trim(doctos.pedido("Cobserva01").ToString)
-                DgvPedidos.Rows(posicion).Cells(12).Value = doctos.producto("CidProdu01").ToString
-                DgvPedidos.Rows(posicion).Cells(13).Value = doctos.pedido("Cidmovim01").ToString
-                DgvPedidos.Rows(posicion).Cells(14).Value = doctos.pedido("Cidalmacen").ToString
+                DgvPedidos.Rows(posicion).Cells(10).Value = Trim(doctos.pedido("Cobserva01").ToString)
+                DgvPedidos.Rows(posicion).Cells(11).Value = doctos.producto("CidProdu01").ToString
+                DgvPedidos.Rows(posicion).Cells(12).Value = doctos.pedido("Cidmovim01").ToString
+                DgvPedidos.Rows(posicion).Cells(13).Value = doctos.pedido("Cidalmacen").ToString
                 ' posicion is passed so the stock check for a line lands on the same grid row and
                 ' arreglo slot.
                 busca(CInt(doctos.pedido("CIDPRODU01").ToString), CInt(doctos.pedido("Cidalmacen").ToString), CDbl(doctos.pedido("Cunidades").ToString), posicion, Trim(doctos.producto("Cnombrep01").ToString))
                 posicion = posicion + 1
             Next
             ' idCli holds the customer of the first line, set inside the loop.
-            TxtCodigo.Text = IClsDevuelveDts.DevuelveValor("Ccodigoc01", "mgw10002", "WHERE  Cidclien01=" & idCli, "S")
+            If sTipoSistema = "AdminPAQ" Then
+                TxtCodigo.Text = IClsDevuelveDts.DevuelveValor("Ccodigoc01", "mgw10002", "WHERE  Cidclien01=" & idCli, "S")
+            Else
+                TxtCodigo.Text = ClsFuncionesTK.ConsultaParametros("SELECT CCODIGOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=@p0", idCli).Rows(0)(0).ToString
+            End If
             dtDetalles = IClsDevuelveDts.DevuelveDTS("E.Clave,S.Estado,S.Etiquetas,S.Agrupa_lot,S.Observacio",
                                                  "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado ",
                                                  "WHERE Cfolio=" & folio & " AND E.ctipodoc=10", 5).Tables(0)
@@ -122,9 +129,9 @@ Partial Public Class FrmVts01
             End If
             If dtDetalles.Rows.Count > 0 Then
                 estatusPedido = dtDetalles.Rows(0)("Estado")
-                ChkEtiqueta.Checked = dtDetalles.Rows(4)("Etiquetas")
-                ChkReetiqueta.Checked = dtDetalles.Rows(3)("Agrupa_lot")
-                CmbMotivo.SelectedValue = dtDetalles(1)("Observacio")
+                ChkEtiqueta.Checked = dtDetalles.Rows(0)("Etiquetas")
+                ChkReetiqueta.Checked = dtDetalles.Rows(0)("Agrupa_lot")
+                CmbMotivo.SelectedValue = dtDetalles(0)("Observacio")
             End If
             ' Cancel, request and the toolbar actions depend on both estado and estatusPedido.
             If estado = 1 Then

@@ -639,8 +639,8 @@ Partial Class FrmVts01
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.Panel6)
         Me.GroupBox2.Controls.Add(Me.Panel3)
+        Me.GroupBox2.Controls.Add(Me.Panel6)
         Me.GroupBox2.Location = New System.Drawing.Point(421, 56)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(632, 65)
@@ -684,7 +684,7 @@ Partial Class FrmVts01
         Me.Panel3.Controls.Add(Me.Button4)
         Me.Panel3.Controls.Add(Me.TxtNoPedido)
         Me.Panel3.Controls.Add(Me.Label21)
-        Me.Panel3.Location = New System.Drawing.Point(8, 56)
+        Me.Panel3.Location = New System.Drawing.Point(8, 10)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(618, 55)
         Me.Panel3.TabIndex = 11
@@ -851,9 +851,9 @@ Partial Class FrmVts01
         Me.Panel1.Controls.Add(Me.Label12)
         Me.Panel1.Controls.Add(Me.LblEdo)
         Me.Panel1.Controls.Add(Me.ToolStrip1)
-        Me.Panel1.Location = New System.Drawing.Point(-1850, 14)
+        Me.Panel1.Location = New System.Drawing.Point(0, 14)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(21138, 70)
+        Me.Panel1.Size = New System.Drawing.Size(1272, 70)
         Me.Panel1.TabIndex = 7
         '
         'Label11

@@ -114,7 +114,9 @@ Partial Public Class FrmVts01
             campo = "M8.cfolio,M8.Cfecha,M8.CIDCLIENTEPROVEEDOR as cidclien01,M8.CRAZONSOCIAL as crazonso01,M8.crfc,M8.CFECHAVENCIMIENTO as cfechave01,M8.cneto," & _
                     "M8.CIMPUESTO1,M8.CTOTAL,M8.CTEXTOEXTRA1 as CTEXTOEX01,M8.ccancelado,M8.CUNIDADESPENDIENTES as cunidade01,M10.CIDPRODUCTO as CIDPRODU01,M10.CUNIDADES," & _
                     "M10.CPRECIO,M10.CNETO,M10.CIMPUESTO1,M10.CRETENCION1 as CRETENCI01,M10.CTOTAL,M10.CIMPORTEEXTRA1 as CIMPORTE01,M10.CFECHAEXTRA as CFECHAEX01," & _
-                    "M10.COBSERVAMOV as COBSERVA01,M10.CIDDOCUMENTO as CIDDOCUM01,M10.CIDALMACEN as Cidalmacen,M10.CIDMOVIMIENTO as Cidmovim01"
+                    "M10.COBSERVAMOV as COBSERVA01,M10.CIDDOCUMENTO as CIDDOCUM01,M10.CIDALMACEN as Cidalmacen,M10.CIDMOVIMIENTO as Cidmovim01," & _
+                    "M8.CFOLIO as CNUMEROD01,M8.CNETO as Cbaseimp1,M8.CIMPUESTO1 as Cnetoimp1,M8.CTOTAL as Ctotal01,M10.CNETO as Creferen01,M10.CIMPUESTO1 as Cdescuen01," & _
+                    "M10.CRETENCION1 as Cimporte02,M10.CIMPORTEEXTRA2 as Cpresupt01"
             tablas = "(admDocumentos AS M8 INNER JOIN admMovimientos AS M10 ON M10.CIDDOCUMENTO=M8.CIDDOCUMENTO)"
             dtDocumento = ClsFuncionesTK.ConsultaParametros("SELECT " & campo & " FROM " & tablas & " WHERE M8.CIDDOCUMENTODE = @p0 AND M10.CAFECTAEXISTENCIA = 3 ORDER BY M8.cfolio", tipoDocto)
             dtProducto = IClsDevuelveDts.DevuelveDTS("CIDPRODUCTO as CidProdu01,CCODIGOPRODUCTO as Ccodigop01,CNOMBREPRODUCTO as Cnombrep01", "admProductos", "", TIpoConsulta.SinLigar).Tables(0)

@@ -184,6 +184,48 @@ Public Class VentasLiberacionTests
         BorraPedido(9320)
     End Sub
 
+    ' El folio tecleado (y Tab) carga solo ese pedido: totales del documento, código del cliente,
+    ' estado y sus partidas en las columnas de la rejilla (Idprod, OrdCli = movimiento, idAlmacen).
+    <Fact>
+    Public Sub LiberacionDeVentasMuestraElPedidoTecleado()
+        AbreEmpresaDemo()
+        SiembraEstado(9382, "EN VENTAS 9382", 10)
+        SiembraPedido(9381, 0, 9382)
+        SiembraPedido(9383, 0, 9382)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3, CIDALMACEN=1 WHERE CIDDOCUMENTO IN (9381, 9383)")
+        Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=9381")
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9381', 'Centro')")
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9381"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Assert.Empty(avisos)
+            Assert.Equal("100.00", CType(Campo(frm, "TxtNeto"), TextBox).Text)
+            Assert.Equal("116.00", CType(Campo(frm, "TxtTotal"), TextBox).Text)
+            Assert.Equal("C001", CType(Campo(frm, "TxtCodigo"), TextBox).Text.Trim)
+            Assert.Equal("EN VENTAS 9382", CType(Campo(frm, "LblEdo"), Label).Text)
+            Dim dgv As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+            Dim filas = dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+            Assert.Single(filas)
+            Assert.Equal("PT001", CStr(filas(0).Cells(0).Value))
+            Assert.Equal("1", CStr(filas(0).Cells("Idprod").Value))
+            Assert.Equal("9381", CStr(filas(0).Cells("OrdCli").Value))
+            Assert.Equal("1", CStr(filas(0).Cells("idAlmacen").Value))
+        Finally
+            t.Stop()
+            frm.Close()
+            BorraPedido(9381)
+            BorraPedido(9383)
+            Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9381'")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9382")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LiberacionDeVentasCargaLosPedidosDelServidorSql()
         AbreEmpresaDemo()

@@ -115,12 +115,12 @@ Partial Class FrmVts05
         Me.dgvListaClien.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.dgvListaClien.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvListaClien.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CCODIGOP01, Me.CNOMBREP01, Me.CPRECIO1, Me.descuento, Me.CLIENTEPRO, Me.CIMPORTE01, Me.FECHA_MOD, Me.REVISION, Me.DOLARES, Me.CARTA_A, Me.MICROBIO, Me.FLUORINADO})
-        Me.dgvListaClien.Location = New System.Drawing.Point(19008, 878)
+        Me.dgvListaClien.Location = New System.Drawing.Point(10, 290)
         Me.dgvListaClien.MultiSelect = False
         Me.dgvListaClien.Name = "dgvListaClien"
         Me.dgvListaClien.RowHeadersVisible = False
         Me.dgvListaClien.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvListaClien.Size = New System.Drawing.Size(1171, 196)
+        Me.dgvListaClien.Size = New System.Drawing.Size(1171, 370)
         Me.dgvListaClien.StandardTab = True
         Me.dgvListaClien.TabIndex = 92
         '
@@ -260,9 +260,9 @@ Partial Class FrmVts05
         Me.Panel8.Controls.Add(Me.txtPrecioL)
         Me.Panel8.Controls.Add(Me.Label9)
         Me.Panel8.Controls.Add(Me.Label5)
-        Me.Panel8.Location = New System.Drawing.Point(20198, 791)
+        Me.Panel8.Location = New System.Drawing.Point(10, 200)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(692, 61)
+        Me.Panel8.Size = New System.Drawing.Size(700, 61)
         Me.Panel8.TabIndex = 85
         '
         'Panel10
@@ -278,10 +278,10 @@ Partial Class FrmVts05
         Me.txtPrecioProd.BackColor = System.Drawing.SystemColors.Control
         Me.txtPrecioProd.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtPrecioProd.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtPrecioProd.Location = New System.Drawing.Point(16777054, 32)
+        Me.txtPrecioProd.Location = New System.Drawing.Point(190, 8)
         Me.txtPrecioProd.Name = "txtPrecioProd"
         Me.txtPrecioProd.ReadOnly = True
-        Me.txtPrecioProd.Size = New System.Drawing.Size(447, 15)
+        Me.txtPrecioProd.Size = New System.Drawing.Size(150, 15)
         Me.txtPrecioProd.TabIndex = 17
         Me.txtPrecioProd.Text = "0"
         Me.txtPrecioProd.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -290,7 +290,7 @@ Partial Class FrmVts05
         '
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
         Me.Label10.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label10.Location = New System.Drawing.Point(16777051, 8)
+        Me.Label10.Location = New System.Drawing.Point(5, 8)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(176, 21)
         Me.Label10.TabIndex = 16
@@ -317,9 +317,9 @@ Partial Class FrmVts05
         Me.txtDescuento.BackColor = System.Drawing.SystemColors.Control
         Me.txtDescuento.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDescuento.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDescuento.Location = New System.Drawing.Point(16776888, 20)
+        Me.txtDescuento.Location = New System.Drawing.Point(190, 35)
         Me.txtDescuento.Name = "txtDescuento"
-        Me.txtDescuento.Size = New System.Drawing.Size(53, 13)
+        Me.txtDescuento.Size = New System.Drawing.Size(60, 13)
         Me.txtDescuento.TabIndex = 0
         Me.txtDescuento.Text = "0"
         Me.txtDescuento.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
@@ -330,9 +330,9 @@ Partial Class FrmVts05
         Me.txtPrecioL.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtPrecioL.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtPrecioL.Enabled = False
-        Me.txtPrecioL.Location = New System.Drawing.Point(18990, 9)
+        Me.txtPrecioL.Location = New System.Drawing.Point(540, 8)
         Me.txtPrecioL.Name = "txtPrecioL"
-        Me.txtPrecioL.Size = New System.Drawing.Size(165, 17)
+        Me.txtPrecioL.Size = New System.Drawing.Size(150, 17)
         Me.txtPrecioL.TabIndex = 0
         Me.txtPrecioL.Text = "0"
         Me.txtPrecioL.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -342,7 +342,7 @@ Partial Class FrmVts05
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
         Me.Label9.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label9.Location = New System.Drawing.Point(16776934, 20)
+        Me.Label9.Location = New System.Drawing.Point(5, 35)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(79, 13)
         Me.Label9.TabIndex = 7
@@ -352,9 +352,9 @@ Partial Class FrmVts05
         '
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label5.Location = New System.Drawing.Point(18871, 9)
+        Me.Label5.Location = New System.Drawing.Point(360, 8)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(71, 23)
+        Me.Label5.Size = New System.Drawing.Size(171, 23)
         Me.Label5.TabIndex = 6
         Me.Label5.Text = "Precio LORLEREL i® Comercial $:"
         '
@@ -395,16 +395,16 @@ Partial Class FrmVts05
         Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel2.Controls.Add(Me.Label1)
-        Me.Panel2.Location = New System.Drawing.Point(16777096, 16777089)
+        Me.Panel2.Location = New System.Drawing.Point(10, 125)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(1190, 783)
+        Me.Panel2.Size = New System.Drawing.Size(100, 18)
         Me.Panel2.TabIndex = 84
         '
         'Label1
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Location = New System.Drawing.Point(16777080, 792)
+        Me.Label1.Location = New System.Drawing.Point(2, 2)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(49, 13)
         Me.Label1.TabIndex = 3
@@ -424,18 +424,18 @@ Partial Class FrmVts05
         Me.Panel3.Controls.Add(Me.Label2)
         Me.Panel3.Controls.Add(Me.txtCProducto)
         Me.Panel3.Controls.Add(Me.Label3)
-        Me.Panel3.Location = New System.Drawing.Point(17272, 497)
+        Me.Panel3.Location = New System.Drawing.Point(10, 145)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(669, 211)
+        Me.Panel3.Size = New System.Drawing.Size(700, 50)
         Me.Panel3.TabIndex = 91
         '
         'cmdF3Productos
         '
         Me.cmdF3Productos.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.cmdF3Productos.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdF3Productos.Location = New System.Drawing.Point(20079, 1)
+        Me.cmdF3Productos.Location = New System.Drawing.Point(130, 20)
         Me.cmdF3Productos.Name = "cmdF3Productos"
-        Me.cmdF3Productos.Size = New System.Drawing.Size(586, 23)
+        Me.cmdF3Productos.Size = New System.Drawing.Size(40, 23)
         Me.cmdF3Productos.TabIndex = 18
         Me.cmdF3Productos.Text = "F3"
         Me.cmdF3Productos.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -454,10 +454,10 @@ Partial Class FrmVts05
         Me.txtNomProducto.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtNomProducto.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomProducto.Enabled = False
-        Me.txtNomProducto.Location = New System.Drawing.Point(17550, 847)
+        Me.txtNomProducto.Location = New System.Drawing.Point(180, 22)
         Me.txtNomProducto.Name = "txtNomProducto"
         Me.txtNomProducto.ReadOnly = True
-        Me.txtNomProducto.Size = New System.Drawing.Size(587, 19)
+        Me.txtNomProducto.Size = New System.Drawing.Size(500, 19)
         Me.txtNomProducto.TabIndex = 5
         Me.txtNomProducto.TabStop = False
         '
@@ -473,7 +473,7 @@ Partial Class FrmVts05
         '
         Me.Label2.AutoSize = True
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label2.Location = New System.Drawing.Point(20078, 869)
+        Me.Label2.Location = New System.Drawing.Point(180, 5)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(47, 13)
         Me.Label2.TabIndex = 56
@@ -484,9 +484,9 @@ Partial Class FrmVts05
         Me.txtCProducto.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCProducto.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCProducto.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCProducto.Location = New System.Drawing.Point(17674, 876)
+        Me.txtCProducto.Location = New System.Drawing.Point(5, 22)
         Me.txtCProducto.Name = "txtCProducto"
-        Me.txtCProducto.Size = New System.Drawing.Size(462, 21)
+        Me.txtCProducto.Size = New System.Drawing.Size(120, 21)
         Me.txtCProducto.TabIndex = 6
         '
         'Label3
@@ -494,7 +494,7 @@ Partial Class FrmVts05
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label3.Location = New System.Drawing.Point(20811, 875)
+        Me.Label3.Location = New System.Drawing.Point(5, 5)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(39, 13)
         Me.Label3.TabIndex = 0
@@ -504,7 +504,7 @@ Partial Class FrmVts05
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.Color.Transparent
-        Me.Label6.Location = New System.Drawing.Point(20068, 979)
+        Me.Label6.Location = New System.Drawing.Point(2, 2)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(39, 13)
         Me.Label6.TabIndex = 1
@@ -521,18 +521,18 @@ Partial Class FrmVts05
         Me.pnlMaquinas.Controls.Add(Me.Label7)
         Me.pnlMaquinas.Controls.Add(Me.txtCCliente)
         Me.pnlMaquinas.Controls.Add(Me.Label8)
-        Me.pnlMaquinas.Location = New System.Drawing.Point(20156, 924)
+        Me.pnlMaquinas.Location = New System.Drawing.Point(10, 70)
         Me.pnlMaquinas.Name = "pnlMaquinas"
-        Me.pnlMaquinas.Size = New System.Drawing.Size(435, 20)
+        Me.pnlMaquinas.Size = New System.Drawing.Size(700, 50)
         Me.pnlMaquinas.TabIndex = 90
         '
         'cmdF3Clientes
         '
         Me.cmdF3Clientes.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.cmdF3Clientes.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdF3Clientes.Location = New System.Drawing.Point(269, 2)
+        Me.cmdF3Clientes.Location = New System.Drawing.Point(130, 20)
         Me.cmdF3Clientes.Name = "cmdF3Clientes"
-        Me.cmdF3Clientes.Size = New System.Drawing.Size(586, 23)
+        Me.cmdF3Clientes.Size = New System.Drawing.Size(40, 23)
         Me.cmdF3Clientes.TabIndex = 6
         Me.cmdF3Clientes.Text = "F3"
         Me.cmdF3Clientes.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -541,9 +541,9 @@ Partial Class FrmVts05
         'Panel13
         '
         Me.Panel13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel13.Location = New System.Drawing.Point(20486, 681)
+        Me.Panel13.Location = New System.Drawing.Point(180, 40)
         Me.Panel13.Name = "Panel13"
-        Me.Panel13.Size = New System.Drawing.Size(683, 1)
+        Me.Panel13.Size = New System.Drawing.Size(500, 1)
         Me.Panel13.TabIndex = 10
         '
         'txtNomCliente
@@ -551,26 +551,26 @@ Partial Class FrmVts05
         Me.txtNomCliente.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtNomCliente.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomCliente.Enabled = False
-        Me.txtNomCliente.Location = New System.Drawing.Point(21175, 852)
+        Me.txtNomCliente.Location = New System.Drawing.Point(180, 22)
         Me.txtNomCliente.Name = "txtNomCliente"
         Me.txtNomCliente.ReadOnly = True
-        Me.txtNomCliente.Size = New System.Drawing.Size(1109, 13)
+        Me.txtNomCliente.Size = New System.Drawing.Size(500, 13)
         Me.txtNomCliente.TabIndex = 1
         Me.txtNomCliente.TabStop = False
         '
         'Panel14
         '
         Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel14.Location = New System.Drawing.Point(20353, 840)
+        Me.Panel14.Location = New System.Drawing.Point(5, 44)
         Me.Panel14.Name = "Panel14"
-        Me.Panel14.Size = New System.Drawing.Size(799, 17)
+        Me.Panel14.Size = New System.Drawing.Size(120, 1)
         Me.Panel14.TabIndex = 15
         '
         'Label7
         '
         Me.Label7.AutoSize = True
         Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label7.Location = New System.Drawing.Point(21169, 852)
+        Me.Label7.Location = New System.Drawing.Point(180, 5)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(47, 13)
         Me.Label7.TabIndex = 1
@@ -581,9 +581,9 @@ Partial Class FrmVts05
         Me.txtCCliente.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCCliente.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtCCliente.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCCliente.Location = New System.Drawing.Point(16777142, 15)
+        Me.txtCCliente.Location = New System.Drawing.Point(5, 22)
         Me.txtCCliente.Name = "txtCCliente"
-        Me.txtCCliente.Size = New System.Drawing.Size(378, 21)
+        Me.txtCCliente.Size = New System.Drawing.Size(120, 21)
         Me.txtCCliente.TabIndex = 0
         '
         'Label8
@@ -591,7 +591,7 @@ Partial Class FrmVts05
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label8.Location = New System.Drawing.Point(16777145, 17)
+        Me.Label8.Location = New System.Drawing.Point(5, 5)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(39, 13)
         Me.Label8.TabIndex = 2
@@ -604,7 +604,7 @@ Partial Class FrmVts05
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.lblMensajes)
-        Me.pnlMsg.Location = New System.Drawing.Point(18738, 924)
+        Me.pnlMsg.Location = New System.Drawing.Point(10, 665)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(692, 28)
         Me.pnlMsg.TabIndex = 95
@@ -613,7 +613,7 @@ Partial Class FrmVts05
         '
         Me.picMensajes.BackColor = System.Drawing.Color.Transparent
         Me.picMensajes.Image = My.Resources.Resources.Info
-        Me.picMensajes.Location = New System.Drawing.Point(19652, 37)
+        Me.picMensajes.Location = New System.Drawing.Point(2, 4)
         Me.picMensajes.Name = "picMensajes"
         Me.picMensajes.Size = New System.Drawing.Size(20, 20)
         Me.picMensajes.TabIndex = 10
@@ -625,9 +625,9 @@ Partial Class FrmVts05
         Me.lblMensajes.BackColor = System.Drawing.Color.Transparent
         Me.lblMensajes.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMensajes.ForeColor = System.Drawing.Color.FromArgb(CType(CType(179, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(91, Byte), Integer))
-        Me.lblMensajes.Location = New System.Drawing.Point(17296, 724)
+        Me.lblMensajes.Location = New System.Drawing.Point(25, 6)
         Me.lblMensajes.Name = "lblMensajes"
-        Me.lblMensajes.Size = New System.Drawing.Size(14, 16)
+        Me.lblMensajes.Size = New System.Drawing.Size(600, 16)
         Me.lblMensajes.TabIndex = 3
         Me.lblMensajes.Text = "a"
         '
@@ -710,7 +710,7 @@ Partial Class FrmVts05
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.Color.Transparent
-        Me.Label4.Location = New System.Drawing.Point(19230, 769)
+        Me.Label4.Location = New System.Drawing.Point(10, 52)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(289, 13)
         Me.Label4.TabIndex = 92
@@ -722,7 +722,7 @@ Partial Class FrmVts05
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.Label6)
-        Me.Panel1.Location = New System.Drawing.Point(19168, 891)
+        Me.Panel1.Location = New System.Drawing.Point(10, 265)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(432, 21)
         Me.Panel1.TabIndex = 93

@@ -266,13 +266,13 @@ Partial Class FrmGen13
         Me.dgvÓrdenesP.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvÓrdenesP.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Codigo, Me.Nombre, Me.FechaI, Me.TurnoI, Me.FechaF, Me.TurnoF, Me.SUFIJO, Me.ident, Me.cidprodu01})
         Me.dgvÓrdenesP.GridColor = System.Drawing.SystemColors.Control
-        Me.dgvÓrdenesP.Location = New System.Drawing.Point(246, 65)
+        Me.dgvÓrdenesP.Location = New System.Drawing.Point(246, 200)
         Me.dgvÓrdenesP.MultiSelect = False
         Me.dgvÓrdenesP.Name = "dgvÓrdenesP"
         Me.dgvÓrdenesP.ReadOnly = True
         Me.dgvÓrdenesP.RowHeadersVisible = False
         Me.dgvÓrdenesP.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvÓrdenesP.Size = New System.Drawing.Size(1165, 421)
+        Me.dgvÓrdenesP.Size = New System.Drawing.Size(1165, 295)
         Me.dgvÓrdenesP.TabIndex = 36
         '
         'Panel4

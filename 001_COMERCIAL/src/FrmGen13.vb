@@ -111,11 +111,11 @@ Public Class FrmGen13
                     ' 30/12/1899 is the zero date of the OLE date format. It is compared as text,
                     ' so it only matches under a culture that formats dates exactly this way.
                     ' Matching cells are blanked so no date is shown.
-                    If dgvÓrdenesP.Item("FECHAI", row).Value.ToString = "30/12/1899 12:00:00 a.m." Then
-                        dgvÓrdenesP.Item("FechaI", row).Value = DBNull.Value
+                    If dtÓrdenesProd.Rows(row)("FechaI").ToString = "30/12/1899 12:00:00 a.m." Then
+                        dtÓrdenesProd.Rows(row)("FechaI") = DBNull.Value
                     End If
-                    If dgvÓrdenesP.Item("FECHAF", row).Value.ToString = "30/12/1899 12:00:00 a.m." Then
-                        dgvÓrdenesP.Item("FechaF", row).Value = DBNull.Value
+                    If dtÓrdenesProd.Rows(row)("FechaF").ToString = "30/12/1899 12:00:00 a.m." Then
+                        dtÓrdenesProd.Rows(row)("FechaF") = DBNull.Value
                     End If
                 Next
             End If

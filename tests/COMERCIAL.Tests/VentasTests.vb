@@ -159,6 +159,42 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' Calendario de producción: el pedido 9420 (Enter) ofrece sus productos planeados; al elegir
+    ' PT001 de la orden 0001 la rejilla muestra sus dos secciones y la forma queda utilizable.
+    <Fact>
+    Public Sub CalendarioMuestraLasSeccionesDelProductoDelPedido()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9420)
+        For Each seccion In {1, 2}
+            Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, padre, codigo, idprodu01, cnombrep01, seccion, finicial, tinicial, ffinal, tfinal, sufijo, cfechaex01, estado, cancel_vir) " &
+                "VALUES (@p0, '0001', '', 'P', '0', 'PT001', 1, 'PRODUCTO TERMINADO UNO', @p1, @p2, 1, @p2, 2, @p1, @p2, 0, 0)", 9420, seccion, New Date(2030, 6, seccion))
+        Next
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim frm As New FrmGen13
+        Try
+            EnCulturaMx(Sub()
+                            frm.Show()
+                            Pausa(2)
+                            CType(Campo(frm, "txtPedido"), TextBox).Text = "9420"
+                            Llama(frm, "txtPedido_KeyDown", frm, New KeyEventArgs(Keys.Enter))
+                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                            Pausa(0.5)
+                            CType(Campo(frm, "cbOrdenProd"), ComboBox).SelectedIndex = 1
+                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
+                            Pausa(0.5)
+                        End Sub)
+            Assert.Empty(avisos)
+            Dim dgv As DataGridView = CType(Campo(frm, "dgvÓrdenesP"), DataGridView)
+            Assert.Equal(2, dgv.RowCount)
+            Assert.True(dgv.Enabled)
+        Finally
+            t.Stop()
+            frm.Close()
+            Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9420)
+        End Try
+    End Sub
+
     ' Hoja de embarque liberada (doc_embarque/mov_embarque, como las escribe FrmEmb01) de un pedido en el
     ' host; "Facturar" la carga y "Guardar" da de alta la factura con el SDK y marca la partida del embarque.
     Private Shared Sub SiembraEmbarque(folio As Integer)

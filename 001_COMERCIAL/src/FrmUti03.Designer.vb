@@ -202,7 +202,7 @@ Partial Class FrmUti03
         Me.GroupBox7.Controls.Add(Me.Label32)
         Me.GroupBox7.Controls.Add(Me.dtpFechaFin)
         Me.GroupBox7.Controls.Add(Me.dtpFechaIni)
-        Me.GroupBox7.Location = New System.Drawing.Point(2, 47)
+        Me.GroupBox7.Location = New System.Drawing.Point(565, 29)
         Me.GroupBox7.Name = "GroupBox7"
         Me.GroupBox7.Size = New System.Drawing.Size(251, 57)
         Me.GroupBox7.TabIndex = 3
@@ -330,7 +330,7 @@ Partial Class FrmUti03
         Me.rdbSeleccion.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.rdbSeleccion.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbSeleccion.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbSeleccion.Location = New System.Drawing.Point(9, -64)
+        Me.rdbSeleccion.Location = New System.Drawing.Point(9, 4)
         Me.rdbSeleccion.Name = "rdbSeleccion"
         Me.rdbSeleccion.Size = New System.Drawing.Size(162, 18)
         Me.rdbSeleccion.TabIndex = 6

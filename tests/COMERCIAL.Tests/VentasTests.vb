@@ -159,6 +159,42 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' Calendario de producción: el pedido 9420 (Enter) ofrece sus productos planeados; al elegir
+    ' PT001 de la orden 0001 la rejilla muestra sus dos secciones y la forma queda utilizable.
+    <Fact>
+    Public Sub CalendarioMuestraLasSeccionesDelProductoDelPedido()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9420)
+        For Each seccion In {1, 2}
+            Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, padre, codigo, idprodu01, cnombrep01, seccion, finicial, tinicial, ffinal, tfinal, sufijo, cfechaex01, estado, cancel_vir) " &
+                "VALUES (@p0, '0001', '', 'P', '0', 'PT001', 1, 'PRODUCTO TERMINADO UNO', @p1, @p2, 1, @p2, 2, @p1, @p2, 0, 0)", 9420, seccion, New Date(2030, 6, seccion))
+        Next
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim frm As New FrmGen13
+        Try
+            EnCulturaMx(Sub()
+                            frm.Show()
+                            Pausa(2)
+                            CType(Campo(frm, "txtPedido"), TextBox).Text = "9420"
+                            Llama(frm, "txtPedido_KeyDown", frm, New KeyEventArgs(Keys.Enter))
+                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                            Pausa(0.5)
+                            CType(Campo(frm, "cbOrdenProd"), ComboBox).SelectedIndex = 1
+                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
+                            Pausa(0.5)
+                        End Sub)
+            Assert.Empty(avisos)
+            Dim dgv As DataGridView = CType(Campo(frm, "dgvÓrdenesP"), DataGridView)
+            Assert.Equal(2, dgv.RowCount)
+            Assert.True(dgv.Enabled)
+        Finally
+            t.Stop()
+            frm.Close()
+            Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9420)
+        End Try
+    End Sub
+
     ' Hoja de embarque liberada (doc_embarque/mov_embarque, como las escribe FrmEmb01) de un pedido en el
     ' host; "Facturar" la carga y "Guardar" da de alta la factura con el SDK y marca la partida del embarque.
     Private Shared Sub SiembraEmbarque(folio As Integer)
@@ -233,13 +269,13 @@ Public Class VentasTests
         End Try
     End Sub
 
-    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión) y arma la
-    ' remisión del embarque con el folio siguiente de ese concepto. (Guardar queda habilitado solo en
-    ' modo Facturas: así lo deja la forma al cargar.)
+    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión), arma la
+    ' remisión del embarque con el folio siguiente de ese concepto y Guardar la da de alta en el host.
     <Fact>
     Public Sub RemisionDelEmbarqueSeArmaConElFolioDelConcepto()
         AbreEmpresaDemo()
         SiembraEmbarque(9402)
+        Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=5").Rows(0)(0)
         Dim esperado As Double = CDbl(Sql("SELECT CASE WHEN COALESCE(MAX(D.CFOLIO), 0) > MAX(C.CNOFOLIO) THEN COALESCE(MAX(D.CFOLIO), 0) ELSE MAX(C.CNOFOLIO) END FROM admConceptos C LEFT JOIN admDocumentos D ON D.CIDCONCEPTODOCUMENTO=C.CIDCONCEPTODOCUMENTO WHERE C.CIDCONCEPTODOCUMENTO=5").Rows(0)(0)) + 1
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
@@ -260,12 +296,21 @@ Public Class VentasTests
                             Assert.Equal(1, partidas.RowCount)
                             Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
                             Assert.Empty(avisos)
+                            Assert.True(CType(Campo(frm, "TsbGuardar"), ToolStripButton).Enabled)
+                            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                            Pausa(1)
+                            Assert.Contains("El registro se grabo correctamente", avisos)
                             frm.Close()
                         End Sub)
+            Dim remision As DataTable = Sql("SELECT M8.CFOLIO, M10.CUNIDADES FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=5 AND M10.CIDMOVTOORIGEN=@p0", 9402)
+            Assert.Equal(1, remision.Rows.Count)
+            Assert.Equal(esperado, CDbl(remision.Rows(0)(0)))
+            Assert.Equal(5, CInt(remision.Rows(0)(1)))
         Finally
             t.Stop()
             OdbConnection.tipoMovimiento = "Facturas"
             BorraEmbarque(9402)
+            Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=5", noFolio)
         End Try
     End Sub
 

@@ -99,11 +99,11 @@ Partial Public Class FrmEmb01
         Try
             If dgvDocumento.RowCount > 0 Then
 
-                Dim estado As String = IClsDevuelveDts.DevuelveValor("estado", "Seguimiento", "WHERE Cfolio =" & dgvDocumento.Item("Cfolio", dgvDocumento.CurrentRow.Index).Value, "S")
+                Dim estado As String = IClsDevuelveDts.DevuelveValor("estado", "Seguimiento", "WHERE Cfolio =" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, "S")
 
                 If estado = "10" Then
                     Dim miRutaLogica As String = FrmPrincipal.PRutaEmpresa
-                    Dim nombreEmp As String = Mid(miRutaLogica, 3, miRutaLogica.LastIndexOf("\"))
+                    Dim nombreEmp As String = If(OdbConnection.sTipoSistema = "AdminPAQ", Mid(miRutaLogica, 3, miRutaLogica.LastIndexOf("\")), "CompacWAdmin")
                     OdbConnection.CreaConnection(nombreEmp, OdbConnection.sTipoSistema)
                     Dim PasDev As String = IClsDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" & FrmPrincipal.Usuario, "S")
 
@@ -115,7 +115,7 @@ Partial Public Class FrmEmb01
 
                             If ped = "NULL" Then
 
-                                IClsManttoTablas.mtoSeguimientoLog(dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 53, 0, CmbMotivo.SelectedValue, "", ".F.", ".F.", "", "", "T")
+                                IClsManttoTablas.mtoSeguimientoLog(dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 53, 0, CmbMotivo.SelectedValue, "", ".F.", ".F.", "P", "", 0)
                                 Label23.Text = IClsDevuelveDts.DevuelveValor("E.Clave", "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado", "WHERE S.Cfolio =" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value & " AND E.ctipodoc=10", "S").Trim
                             Else
 
@@ -137,7 +137,7 @@ Partial Public Class FrmEmb01
                                     Next
 
                                     IClsManttoTablas.operacion("DELETE FROM mov_embarque WHERE pedido =" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value)
-                                    IClsManttoTablas.mtoSeguimientoLog(dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 4, 0, CmbMotivo.SelectedValue, "", ".F.", ".F.", "", "", "V")
+                                    IClsManttoTablas.mtoSeguimientoLog(dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 4, 0, CmbMotivo.SelectedValue, "", ".F.", ".F.", "P", "", 0)
 
                                 End If
 

@@ -142,7 +142,7 @@ Partial Public Class FrmEmb01
                     ' If several products share the id, the last match fills the cell. If none
                     ' matches, Cproducto stays empty.
                     Dim query = From producto In dtProducto
-                                Where producto.Field(Of String)("Cidprodu01") = idProducto
+                                Where producto.Field(Of Object)("Cidprodu01") = idProducto
                                 Select New With {.Ccodigop01 = producto.Field(Of Object)("Ccodigop01")}
 
                     For Each p In query
@@ -233,7 +233,7 @@ Partial Public Class FrmEmb01
                     grb04.Enabled = True
                     grb05.Enabled = True
                     grb06.Enabled = True
-                    ActivarDesactivar(False, True, True, True, False, False, False)
+                    ActivarDesactivar(False, True, True, True, True, False, True)
                     ' Clearing the status lets F4 delete lines in dgvEmbarques_KeyUp.
                     txtEstatus.Text = ""
                 End If
@@ -263,9 +263,9 @@ Partial Public Class FrmEmb01
 
         Try
             If dgvEmbarques.RowCount > 0 Then
-                ' Column 11 is found by position, so reordering the grid columns changes which
-                ' click toggles backorder.
-                If dgvEmbarques.CurrentCell.ColumnIndex = 11 Then
+                ' Column 21 (Mover) is found by position, so reordering the grid columns changes
+                ' which click toggles backorder.
+                If dgvEmbarques.CurrentCell.ColumnIndex = 21 Then
                     If dgvEmbarques("dActivo", dgvEmbarques.CurrentRow.Index).Value = True Then
                         dgvEmbarques("Backorder", dgvEmbarques.CurrentRow.Index).Value = True
                         ContMov += 1

@@ -541,7 +541,7 @@ Partial Class FrmEmb01
         '
         Me.Column1.DataPropertyName = "cfolio"
         Me.Column1.HeaderText = "Pedido"
-        Me.Column1.Name = "Column1"
+        Me.Column1.Name = "cfolio"
         Me.Column1.ReadOnly = True
         Me.Column1.Width = 74
         '
@@ -1660,7 +1660,7 @@ Partial Class FrmEmb01
         Me.dgvEmbarques.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgvEmbarques.Location = New System.Drawing.Point(6, 30)
         Me.dgvEmbarques.Name = "dgvEmbarques"
-        Me.dgvEmbarques.ReadOnly = True
+        Me.dgvEmbarques.ReadOnly = False
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle4.BackColor = System.Drawing.SystemColors.Control
         DataGridViewCellStyle4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1825,7 +1825,7 @@ Partial Class FrmEmb01
         '
         Me.Column28.HeaderText = "Mover"
         Me.Column28.Name = "dActivo"
-        Me.Column28.ReadOnly = True
+        Me.Column28.ReadOnly = False
         Me.Column28.Width = 30
         '
         'Column31

@@ -413,7 +413,7 @@ Public Class ComprasEmbarquesTests
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CTEXTOEXTRA1, CUNIDADESPENDIENTES) VALUES (@p0, 2, 3, '', @p0, 1, 'CLIENTE DEMO SA DE CV', 'OC-9821', 16)", 9821)
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CAFECTAEXISTENCIA, CIMPORTEEXTRA2) VALUES (@p0, @p1, 1, 2, 1, 1, 10, 10, 3, 0), (@p2, @p1, 2, 2, 3, 1, 6, 6, 3, 0)", 9821, 9821, 9822)
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 10, 'P', '', 1)", 9821)
-        Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'PT001', 1), ('0', 'MP002', 3)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'E9821', 1), ('0', 'E9821', 3)")
         Sql("INSERT INTO acumuladolotestk (Cidprodu01, Cunidades, lote, Disponible, Cidalmacen) VALUES (1, 50, @p0, 1, 1), (3, 20, @p1, 1, 1)", "9821" & letra & "01", "9821" & letra & "02")
         Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Camioneta 9821','CM-9821',1,1)", 9821)
         Return agregados
@@ -427,7 +427,7 @@ Public Class ComprasEmbarquesTests
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", 9821)
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9821)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='P'", 9821)
-        Sql("DELETE FROM estruc_producto WHERE padre='0' AND codigo IN ('PT001','MP002')")
+        Sql("DELETE FROM estruc_producto WHERE codigo='E9821'")
         Sql("DELETE FROM acumuladolotestk WHERE lote LIKE '9821%'")
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9821)
         If agregados.Contains("15") Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=15")
@@ -477,6 +477,12 @@ Public Class ComprasEmbarquesTests
                 Assert.Equal({4.0, 6.0}, {CDbl(movs.Rows(0)("cantidad")), CDbl(movs.Rows(1)("cantidad"))})
                 Assert.StartsWith("9821", movs.Rows(1)("lote").ToString)
                 Assert.Equal(46.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
+
+                ' La hoja guardada se vuelve a ver (Ver embarques) con sus dos partidas.
+                hoja.txtFolio.Text = folio
+                Llama(hoja, "despliega")
+                Assert.Empty(avisos)
+                Assert.Equal({"PT001", "MP002"}, embarque.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Cproducto").Value)).ToArray())
             End Using
         Finally
             BorraPedidoAEmbarcar(agregados)

@@ -200,7 +200,7 @@ Partial Public Class FrmEmb01
         If MsgBox("Realmente deseas borrar el embarque seleccionado", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = 6 Then
             'actualizo las tablas de acumulado por lote tomando en cuent que son muchas cantidades 
             For i As Integer = 0 To dgvEmbarques.RowCount - 1
-                Dim Querybuscade As String = IClsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & Trim(dgvEmbarques.Rows(i).Cells(3).Value) & "AND Lote='" & Trim(dgvEmbarques.Rows(i).Cells(10).Value) & "' AND Cidalmacen=" & Trim(dgvEmbarques.Rows(i).Cells(12).Value), "S")
+                Dim Querybuscade As String = IClsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & Trim(dgvEmbarques.Rows(i).Cells("cidproducto").Value) & "AND Lote='" & Trim(dgvEmbarques.Rows(i).Cells("lote").Value) & "' AND Cidalmacen=" & Trim(dgvEmbarques.Rows(i).Cells("cidalmacen").Value), "S")
                 Dim Canti As Double
                 Dim Cantir As Double
 
@@ -209,16 +209,16 @@ Partial Public Class FrmEmb01
                 Else
                     Canti = 0.0
                 End If
-                Cantir = CDbl(dgvEmbarques.Rows(i).Cells(13).Value)
+                Cantir = CDbl(dgvEmbarques.Rows(i).Cells("ccantidad").Value)
                 Canti = Canti + Cantir
-                IClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades = " & Canti & " WHERE Cidprodu01=" & Trim(dgvEmbarques.Rows(i).Cells(5).Value) & "AND Lote='" & Trim(dgvEmbarques.Rows(i).Cells(8).Value) & "' AND Cidalmacen=" & Trim(dgvEmbarques.Rows(i).Cells(14).Value))
+                IClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades = " & Canti & " WHERE Cidprodu01=" & Trim(dgvEmbarques.Rows(i).Cells("cidproducto").Value) & "AND Lote='" & Trim(dgvEmbarques.Rows(i).Cells("lote").Value) & "' AND Cidalmacen=" & Trim(dgvEmbarques.Rows(i).Cells("cidalmacen").Value))
 
-                If dgvEmbarques.Rows(i).Cells(6).Value <> 0 Then
+                If dgvEmbarques.Rows(i).Cells("TipoEmb").Value <> 0 Then
                     Dim Cantidadactualr As Double
                     Dim CantidadActuamasdev As Double
-                    Cantidadactualr = CDbl(IClsDevuelveDts.DevuelveValor("Cantidadr", "log_entregas_parciales", "WHERE ident=" & dgvEmbarques.Rows(i).Cells(0).Value, "S"))
-                    CantidadActuamasdev = CDbl(Cantidadactualr + dgvEmbarques.Rows(i).Cells(8).Value)
-                    IClsManttoTablas.operacion("UPDATE log_entregas_parciales set Cantidadr =" & CantidadActuamasdev & "WHERE ident=" & dgvEmbarques.Rows(i).Cells(1).Value)
+                    Cantidadactualr = CDbl(IClsDevuelveDts.DevuelveValor("Cantidadr", "log_entregas_parciales", "WHERE ident=" & dgvEmbarques.Rows(i).Cells("cidPartida").Value, "S"))
+                    CantidadActuamasdev = CDbl(Cantidadactualr + dgvEmbarques.Rows(i).Cells("ccantidad").Value)
+                    IClsManttoTablas.operacion("UPDATE log_entregas_parciales set Cantidadr =" & CantidadActuamasdev & "WHERE ident=" & dgvEmbarques.Rows(i).Cells("cidPartida").Value)
                 End If
 
             Next

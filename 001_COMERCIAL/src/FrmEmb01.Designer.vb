@@ -2025,7 +2025,7 @@ Partial Class FrmEmb01
         Me.tstMover.Size = New System.Drawing.Size(56, 21)
         Me.tstMover.Text = "Mov. Folio"
         Me.tstMover.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
-        Me.tstMover.Visible = False
+        Me.tstMover.Visible = True
         '
         'moverUnidad
         '

@@ -483,6 +483,14 @@ Public Class ComprasEmbarquesTests
                 Llama(hoja, "despliega")
                 Assert.Empty(avisos)
                 Assert.Equal({"PT001", "MP002"}, embarque.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Cproducto").Value)).ToArray())
+
+                ' Eliminar borra la hoja y devuelve lo embarcado a los lotes.
+                Using si As Timer = ContestaSi(avisos)
+                    Llama(hoja, "tstElimina_Click", hoja, EventArgs.Empty)
+                End Using
+                Assert.Equal(0, Sql("SELECT folio FROM mov_embarque WHERE folio=@p0", CLng(folio)).Rows.Count)
+                Assert.Equal(0, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0", CLng(folio)).Rows.Count)
+                Assert.Equal(50.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
             End Using
         Finally
             BorraPedidoAEmbarcar(agregados)

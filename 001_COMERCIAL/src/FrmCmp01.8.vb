@@ -159,7 +159,7 @@ Partial Public Class FrmCmp01
     Private Sub ubicarCelda(ByVal col1 As Integer, ByVal ren1 As Integer)
         If col1 = Ccodigo.Index Then
             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 25)
-            If Ccodigo.ReadOnly = False Then
+            If Ccodigo.ReadOnly = True Then
                 ponerboton()
             End If
         ElseIf col1 = Calmacen.Index Then
@@ -203,7 +203,7 @@ Partial Public Class FrmCmp01
 
     Public Sub desplegarVentana()
         Try
-            If columna = 5 Then
+            If columna = Ccodigo.Index Then
                 Dim cod As String = Nothing
                 If sTipoSistema = "AdminPAQ" Then
                     cod = catalogoF3("Ccodigop01", "Cnombrep01", "Cidprodu01", _
@@ -317,6 +317,7 @@ Partial Public Class FrmCmp01
             GCampo3 = cmp3 'DESCRIP
             Gtabla = tbl 'CINVENTARIO10
             GCondicion = cond
+            FrmGen002_Busquedas.cargaMiDT = cFND_noCargaMiDT
             f.Left = ubic.X
             ' Dialogs near the bottom of the screen move up by a net 360 pixels so they open above
             ' the cell. A cell at screen Y 600 gives Top 240, and one at Y 300 gives Top 350.

@@ -166,9 +166,9 @@ Partial Public Class FrmCmp01
 
             Dim decDesc As String = Nothing
             If sTipoSistema = "AdminPAQ" Then
-                ICLSdevuelveDts.DevuelveValor("cdescuen02", "mgw10002", "WHERE cidclien01=" & idcliente, "S")
+                decDesc = ICLSdevuelveDts.DevuelveValor("cdescuen02", "mgw10002", "WHERE Ccodigoc01='" & TextoSQL(TxtCodigo.Text.Trim) & "'", "S")
             Else
-                ICLSdevuelveDts.DevuelveValor("CDESCUENTOMOVTO", "admClientes", "WHERE CIDCLIENTEPROVEEDOR=" & idcliente, "S")
+                decDesc = ICLSdevuelveDts.DevuelveValor("CDESCUENTOMOVTO", "admClientes", "WHERE CCODIGOCLIENTE='" & TextoSQL(TxtCodigo.Text.Trim) & "'", "S")
             End If
 
             If decDesc = 0 Then

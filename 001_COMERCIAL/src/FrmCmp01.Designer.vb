@@ -482,23 +482,23 @@ Partial Class FrmCmp01
         Me.grbEncabezado.Controls.Add(Me.Label74)
         Me.grbEncabezado.Controls.Add(Me.cmbConceptoCom)
         Me.grbEncabezado.Controls.Add(Me.Label13)
-        Me.grbEncabezado.Controls.Add(Me.Panel13)
         Me.grbEncabezado.Controls.Add(Me.txtTipo)
+        Me.grbEncabezado.Controls.Add(Me.Panel13)
         Me.grbEncabezado.Controls.Add(Me.Label8)
         Me.grbEncabezado.Controls.Add(Me.dtpFechaPed)
         Me.grbEncabezado.Controls.Add(Me.bttnCodigo)
         Me.grbEncabezado.Controls.Add(Me.Panel6)
         Me.grbEncabezado.Controls.Add(Me.Panel3)
-        Me.grbEncabezado.Controls.Add(Me.Panel11)
         Me.grbEncabezado.Controls.Add(Me.TxtNombre)
-        Me.grbEncabezado.Controls.Add(Me.Panel10)
+        Me.grbEncabezado.Controls.Add(Me.Panel11)
         Me.grbEncabezado.Controls.Add(Me.TxtCodigo)
+        Me.grbEncabezado.Controls.Add(Me.Panel10)
         Me.grbEncabezado.Controls.Add(Me.Label5)
         Me.grbEncabezado.Controls.Add(Me.Label4)
         Me.grbEncabezado.Controls.Add(Me.Label3)
-        Me.grbEncabezado.Location = New System.Drawing.Point(558, 17)
+        Me.grbEncabezado.Location = New System.Drawing.Point(19, 88)
         Me.grbEncabezado.Name = "grbEncabezado"
-        Me.grbEncabezado.Size = New System.Drawing.Size(996, 145)
+        Me.grbEncabezado.Size = New System.Drawing.Size(1535, 150)
         Me.grbEncabezado.TabIndex = 37
         Me.grbEncabezado.TabStop = False
         '
@@ -509,7 +509,7 @@ Partial Class FrmCmp01
         Me.Button2.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Button2.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button2.Location = New System.Drawing.Point(919, 10)
+        Me.Button2.Location = New System.Drawing.Point(620, 52)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(53, 19)
         Me.Button2.TabIndex = 173
@@ -520,16 +520,16 @@ Partial Class FrmCmp01
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(559, 15)
+        Me.Panel1.Location = New System.Drawing.Point(1115, 10)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(413, 126)
+        Me.Panel1.Size = New System.Drawing.Size(400, 126)
         Me.Panel1.TabIndex = 172
         '
         'txtMoneda
         '
         Me.txtMoneda.BackColor = System.Drawing.SystemColors.Control
         Me.txtMoneda.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtMoneda.Location = New System.Drawing.Point(846, 129)
+        Me.txtMoneda.Location = New System.Drawing.Point(490, 57)
         Me.txtMoneda.Name = "txtMoneda"
         Me.txtMoneda.Size = New System.Drawing.Size(126, 13)
         Me.txtMoneda.TabIndex = 171
@@ -539,7 +539,7 @@ Partial Class FrmCmp01
         Me.Label74.AutoSize = True
         Me.Label74.BackColor = System.Drawing.SystemColors.Control
         Me.Label74.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label74.Location = New System.Drawing.Point(735, 146)
+        Me.Label74.Location = New System.Drawing.Point(690, 57)
         Me.Label74.Name = "Label74"
         Me.Label74.Size = New System.Drawing.Size(56, 13)
         Me.Label74.TabIndex = 170
@@ -552,7 +552,7 @@ Partial Class FrmCmp01
         Me.cmbConceptoCom.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbConceptoCom.FormattingEnabled = True
         Me.cmbConceptoCom.ItemHeight = 13
-        Me.cmbConceptoCom.Location = New System.Drawing.Point(646, 143)
+        Me.cmbConceptoCom.Location = New System.Drawing.Point(750, 54)
         Me.cmbConceptoCom.Name = "cmbConceptoCom"
         Me.cmbConceptoCom.Size = New System.Drawing.Size(326, 21)
         Me.cmbConceptoCom.TabIndex = 167
@@ -563,7 +563,7 @@ Partial Class FrmCmp01
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
         Me.Label13.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label13.Location = New System.Drawing.Point(795, 72)
+        Me.Label13.Location = New System.Drawing.Point(230, 57)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(95, 13)
         Me.Label13.TabIndex = 169
@@ -572,7 +572,7 @@ Partial Class FrmCmp01
         'Panel13
         '
         Me.Panel13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel13.Location = New System.Drawing.Point(889, 67)
+        Me.Panel13.Location = New System.Drawing.Point(330, 53)
         Me.Panel13.Name = "Panel13"
         Me.Panel13.Size = New System.Drawing.Size(84, 22)
         Me.Panel13.TabIndex = 164
@@ -581,7 +581,7 @@ Partial Class FrmCmp01
         '
         Me.txtTipo.BackColor = System.Drawing.SystemColors.Control
         Me.txtTipo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtTipo.Location = New System.Drawing.Point(890, 68)
+        Me.txtTipo.Location = New System.Drawing.Point(331, 54)
         Me.txtTipo.Name = "txtTipo"
         Me.txtTipo.Size = New System.Drawing.Size(82, 20)
         Me.txtTipo.TabIndex = 165
@@ -591,7 +591,7 @@ Partial Class FrmCmp01
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label8.Location = New System.Drawing.Point(815, 130)
+        Me.Label8.Location = New System.Drawing.Point(430, 57)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(37, 13)
         Me.Label8.TabIndex = 163
@@ -600,7 +600,7 @@ Partial Class FrmCmp01
         'dtpFechaPed
         '
         Me.dtpFechaPed.Format = System.Windows.Forms.DateTimePickerFormat.[Long]
-        Me.dtpFechaPed.Location = New System.Drawing.Point(646, 70)
+        Me.dtpFechaPed.Location = New System.Drawing.Point(70, 54)
         Me.dtpFechaPed.Name = "dtpFechaPed"
         Me.dtpFechaPed.Size = New System.Drawing.Size(143, 20)
         Me.dtpFechaPed.TabIndex = 161
@@ -612,9 +612,9 @@ Partial Class FrmCmp01
         Me.bttnCodigo.ForeColor = System.Drawing.SystemColors.WindowText
         Me.bttnCodigo.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.bttnCodigo.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.bttnCodigo.Location = New System.Drawing.Point(510, 98)
+        Me.bttnCodigo.Location = New System.Drawing.Point(165, 14)
         Me.bttnCodigo.Name = "bttnCodigo"
-        Me.bttnCodigo.Size = New System.Drawing.Size(42, 34)
+        Me.bttnCodigo.Size = New System.Drawing.Size(42, 24)
         Me.bttnCodigo.TabIndex = 146
         Me.bttnCodigo.Text = "F3"
         Me.bttnCodigo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -627,7 +627,7 @@ Partial Class FrmCmp01
         Me.Panel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel6.Controls.Add(Me.Label1)
-        Me.Panel6.Location = New System.Drawing.Point(72, 13)
+        Me.Panel6.Location = New System.Drawing.Point(1120, 20)
         Me.Panel6.Name = "Panel6"
         Me.Panel6.Size = New System.Drawing.Size(413, 24)
         Me.Panel6.TabIndex = 168
@@ -647,35 +647,35 @@ Partial Class FrmCmp01
         '
         Me.Panel3.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel3.Controls.Add(Me.Panel4)
         Me.Panel3.Controls.Add(Me.Txtserie)
+        Me.Panel3.Controls.Add(Me.Panel4)
         Me.Panel3.Controls.Add(Me.Label21)
         Me.Panel3.Controls.Add(Me.Label16)
         Me.Panel3.Controls.Add(Me.dtpFechaEnt)
         Me.Panel3.Controls.Add(Me.dtpfechaVen)
         Me.Panel3.Controls.Add(Me.Label10)
+        Me.Panel3.Controls.Add(Me.txtFolio)
         Me.Panel3.Controls.Add(Me.Panel5)
         Me.Panel3.Controls.Add(Me.Label2)
         Me.Panel3.Controls.Add(Me.btnFolio)
-        Me.Panel3.Controls.Add(Me.txtFolio)
-        Me.Panel3.Location = New System.Drawing.Point(88, 58)
+        Me.Panel3.Location = New System.Drawing.Point(10, 85)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(447, 83)
+        Me.Panel3.Size = New System.Drawing.Size(1100, 55)
         Me.Panel3.TabIndex = 162
         '
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(214, 11)
+        Me.Panel4.Location = New System.Drawing.Point(270, 5)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(224, 19)
+        Me.Panel4.Size = New System.Drawing.Size(60, 19)
         Me.Panel4.TabIndex = 172
         '
         'Txtserie
         '
         Me.Txtserie.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Txtserie.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Txtserie.Location = New System.Drawing.Point(296, 18)
+        Me.Txtserie.Location = New System.Drawing.Point(275, 8)
         Me.Txtserie.Name = "Txtserie"
         Me.Txtserie.Size = New System.Drawing.Size(48, 13)
         Me.Txtserie.TabIndex = 171
@@ -685,7 +685,7 @@ Partial Class FrmCmp01
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Label21.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label21.Location = New System.Drawing.Point(232, 18)
+        Me.Label21.Location = New System.Drawing.Point(235, 8)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(34, 13)
         Me.Label21.TabIndex = 170
@@ -694,7 +694,7 @@ Partial Class FrmCmp01
         'Label16
         '
         Me.Label16.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label16.Location = New System.Drawing.Point(251, 38)
+        Me.Label16.Location = New System.Drawing.Point(345, 8)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(72, 17)
         Me.Label16.TabIndex = 155
@@ -703,7 +703,7 @@ Partial Class FrmCmp01
         'dtpFechaEnt
         '
         Me.dtpFechaEnt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaEnt.Location = New System.Drawing.Point(322, 39)
+        Me.dtpFechaEnt.Location = New System.Drawing.Point(425, 5)
         Me.dtpFechaEnt.Name = "dtpFechaEnt"
         Me.dtpFechaEnt.Size = New System.Drawing.Size(121, 20)
         Me.dtpFechaEnt.TabIndex = 149
@@ -711,7 +711,7 @@ Partial Class FrmCmp01
         'dtpfechaVen
         '
         Me.dtpfechaVen.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpfechaVen.Location = New System.Drawing.Point(646, 78)
+        Me.dtpfechaVen.Location = New System.Drawing.Point(640, 5)
         Me.dtpfechaVen.Name = "dtpfechaVen"
         Me.dtpfechaVen.Size = New System.Drawing.Size(121, 20)
         Me.dtpfechaVen.TabIndex = 160
@@ -721,7 +721,7 @@ Partial Class FrmCmp01
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Label10.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label10.Location = New System.Drawing.Point(103, 3)
+        Me.Label10.Location = New System.Drawing.Point(5, 8)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(34, 13)
         Me.Label10.TabIndex = 158
@@ -730,15 +730,15 @@ Partial Class FrmCmp01
         'Panel5
         '
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel5.Location = New System.Drawing.Point(9, 2)
+        Me.Panel5.Location = New System.Drawing.Point(48, 5)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(192, 21)
+        Me.Panel5.Size = New System.Drawing.Size(100, 19)
         Me.Panel5.TabIndex = 154
         '
         'Label2
         '
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label2.Location = New System.Drawing.Point(249, 57)
+        Me.Label2.Location = New System.Drawing.Point(560, 8)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(74, 17)
         Me.Label2.TabIndex = 156
@@ -751,7 +751,7 @@ Partial Class FrmCmp01
         Me.btnFolio.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnFolio.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnFolio.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnFolio.Location = New System.Drawing.Point(120, 75)
+        Me.btnFolio.Location = New System.Drawing.Point(155, 5)
         Me.btnFolio.Name = "btnFolio"
         Me.btnFolio.Size = New System.Drawing.Size(66, 20)
         Me.btnFolio.TabIndex = 150
@@ -764,7 +764,7 @@ Partial Class FrmCmp01
         Me.txtFolio.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtFolio.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtFolio.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtFolio.Location = New System.Drawing.Point(149, 60)
+        Me.txtFolio.Location = New System.Drawing.Point(50, 8)
         Me.txtFolio.Name = "txtFolio"
         Me.txtFolio.Size = New System.Drawing.Size(97, 13)
         Me.txtFolio.TabIndex = 148
@@ -773,9 +773,9 @@ Partial Class FrmCmp01
         'Panel11
         '
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel11.Location = New System.Drawing.Point(170, 59)
+        Me.Panel11.Location = New System.Drawing.Point(268, 18)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(367, 21)
+        Me.Panel11.Size = New System.Drawing.Size(340, 18)
         Me.Panel11.TabIndex = 165
         '
         'TxtNombre
@@ -783,7 +783,7 @@ Partial Class FrmCmp01
         Me.TxtNombre.BackColor = System.Drawing.SystemColors.Control
         Me.TxtNombre.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TxtNombre.Enabled = False
-        Me.TxtNombre.Location = New System.Drawing.Point(179, 42)
+        Me.TxtNombre.Location = New System.Drawing.Point(270, 20)
         Me.TxtNombre.Name = "TxtNombre"
         Me.TxtNombre.Size = New System.Drawing.Size(336, 14)
         Me.TxtNombre.TabIndex = 147
@@ -791,18 +791,18 @@ Partial Class FrmCmp01
         'Panel10
         '
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel10.Location = New System.Drawing.Point(526, 16)
+        Me.Panel10.Location = New System.Drawing.Point(68, 18)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.Size = New System.Drawing.Size(46, 13)
+        Me.Panel10.Size = New System.Drawing.Size(94, 17)
         Me.Panel10.TabIndex = 166
         '
         'TxtCodigo
         '
         Me.TxtCodigo.BackColor = System.Drawing.SystemColors.Control
         Me.TxtCodigo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtCodigo.Location = New System.Drawing.Point(527, 17)
+        Me.TxtCodigo.Location = New System.Drawing.Point(70, 20)
         Me.TxtCodigo.Name = "TxtCodigo"
-        Me.TxtCodigo.Size = New System.Drawing.Size(44, 12)
+        Me.TxtCodigo.Size = New System.Drawing.Size(90, 13)
         Me.TxtCodigo.TabIndex = 167
         '
         'Label5
@@ -810,7 +810,7 @@ Partial Class FrmCmp01
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label5.Location = New System.Drawing.Point(124, 59)
+        Me.Label5.Location = New System.Drawing.Point(215, 22)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(44, 13)
         Me.Label5.TabIndex = 155
@@ -821,7 +821,7 @@ Partial Class FrmCmp01
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
         Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label4.Location = New System.Drawing.Point(53, 5)
+        Me.Label4.Location = New System.Drawing.Point(10, 22)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(43, 13)
         Me.Label4.TabIndex = 1
@@ -832,7 +832,7 @@ Partial Class FrmCmp01
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
         Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label3.Location = New System.Drawing.Point(11, 78)
+        Me.Label3.Location = New System.Drawing.Point(10, 57)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(36, 13)
         Me.Label3.TabIndex = 0
@@ -867,7 +867,7 @@ Partial Class FrmCmp01
         Me.grbDetalle.Controls.Add(Me.Panel8)
         Me.grbDetalle.Controls.Add(Me.DgvCompras)
         Me.grbDetalle.Enabled = False
-        Me.grbDetalle.Location = New System.Drawing.Point(179, 166)
+        Me.grbDetalle.Location = New System.Drawing.Point(19, 240)
         Me.grbDetalle.Name = "grbDetalle"
         Me.grbDetalle.Size = New System.Drawing.Size(1375, 299)
         Me.grbDetalle.TabIndex = 173

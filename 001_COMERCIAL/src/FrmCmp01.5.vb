@@ -82,7 +82,7 @@ Partial Public Class FrmCmp01
 
             If dtSistema.AsEnumerable().ElementAtOrDefault(0)(3) = 1 Then
                 Cprecio.Visible = True
-                Cprecio.ReadOnly = True
+                Cprecio.ReadOnly = False
                 ultimaCol = Cprecio.Index
             Else
                 If dtSistema.AsEnumerable().ElementAtOrDefault(0)(3) = 1 Then

@@ -2162,7 +2162,7 @@ Partial Class FrmCmp01
         Me.Ccantidad.DefaultCellStyle = DataGridViewCellStyle14
         Me.Ccantidad.HeaderText = "Cantidad"
         Me.Ccantidad.Name = "Ccantidad"
-        Me.Ccantidad.ReadOnly = True
+        Me.Ccantidad.ReadOnly = False
         Me.Ccantidad.Visible = False
         Me.Ccantidad.Width = 63
         '

@@ -214,6 +214,52 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
+    Private Shared Sub BorraOrdenManual()
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2)")
+        Sql("DELETE FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2")
+    End Sub
+
+    ' Órden de compra capturada a mano con el concepto y el proveedor del sembrado: cada partida
+    ' toma el producto de la búsqueda, su precio y cantidad escritos, y Guardar la deja con sus
+    ' dos movimientos en el sistema administrativo.
+    <Fact>
+    Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
+        AbreEmpresaDemo()
+        BorraOrdenManual()
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmCmp01
+                frm.Show()
+                CType(Campo(frm, "TxtCodigo"), TextBox).Text = "P001"
+                Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
+                Assert.Equal("PROVEEDOR DEMO SA DE CV", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
+                Dim compras As DataGridView = CType(Campo(frm, "DgvCompras"), DataGridView)
+                For Each p In {New With {.Codigo = "MP001", .Cantidad = "10", .Precio = "12.5"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = "3.2"}}
+                    If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
+                    Dim fila As Integer = compras.RowCount - 1
+                    compras.CurrentCell = compras.Item(0, fila)
+                    compras.Item(0, fila).Value = p.Codigo
+                    Llama(frm, "obtenerPrd")   ' lo que hace escoger el producto en la búsqueda
+                    compras.Item("Calmacen", fila).Value = "1"
+                    compras.Item("Ccantidad", fila).Value = p.Cantidad
+                    compras.Item("Cprecio", fila).Value = p.Precio
+                    Llama(frm, "calculo", fila)
+                Next
+                Assert.Empty(avisos)
+                Assert.Equal(125.0, CDbl(compras.Item("Cneto", 0).Value))
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
+                Espera(Function() Not lector.IsBusy)
+            End Using
+            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=2 ORDER BY M.CIDPRODUCTO")
+            Assert.Equal(2, mov.Rows.Count)
+            Assert.Equal({10.0, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
+            Assert.Equal(12.5, CDbl(mov.Rows(0)("CPRECIO")))
+        Finally
+            BorraOrdenManual()
+        End Try
+    End Sub
+
     Private Shared Sub BorraEmbarqueDePrueba()
         Sql("DELETE FROM mov_embarque WHERE folio=@p0", 9801)
         Sql("DELETE FROM doc_embarque WHERE Folio=@p0", 9801)

@@ -323,6 +323,8 @@ Public Class IngenieriaTests
         Assert.Equal("PT9603", Convert.ToString(lista.Rows(0).Cells(0).Value))
         Dim componente As DataGridViewRow = lista.Rows(1)
         Assert.Equal("MP9604", Convert.ToString(componente.Cells(0).Value))
+        ' Sin factor de conversión la unidad va sola (antes "PZA/NULL").
+        Assert.Equal("PZA", Convert.ToString(componente.Cells(3).Value).Trim)
         Assert.Equal(2D, CDec(componente.Cells(4).Value))
         Assert.Equal(12D, CDec(componente.Cells(5).Value))
         Assert.Equal(6D, CDec(componente.Cells(6).Value))
@@ -628,6 +630,142 @@ Public Class IngenieriaTests
             BorraOrdenTerminada(9674)
             BorraSiembra()
         End Try
+    End Sub
+
+    ' Tres procesos 9611-9613 (con dos o menos la rejilla no carga el elegido).
+    <Fact>
+    Public Sub ProcesoElegidoSeEliminaYLaRejillaSeRecarga()
+        AbreEmpresaDemo()
+        For Each clave As String In {"P9611", "P9612", "P9613"}
+            Sql("DELETE FROM procesos WHERE clave = @p0", clave)
+            Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES (@p0, 'PROCESO A ELIMINAR', 3600, 0, 0, 0, 0, 0, 0, 1)", clave)
+        Next
+        Dim frm As New FrmIng11
+        Dim avisos As New List(Of String)
+        Dim rejilla As DataGridView = CType(Campo(frm, "DgvProceso"), DataGridView)
+        Dim claves As New List(Of String)
+        Using ContestaSi(avisos)
+            frm.Show()
+            rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("clave").Value.ToString.Trim = "P9612").Cells(0)
+            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+            claves.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("clave").Value.ToString.Trim))
+        End Using
+        frm.Hide()
+        Dim quedan As Integer = Sql("SELECT clave FROM procesos WHERE clave IN ('P9611', 'P9612', 'P9613')").Rows.Count
+        Sql("DELETE FROM procesos WHERE clave IN ('P9611', 'P9612', 'P9613')")
+        Assert.Equal({"¿Deseas eliminar el registro seleccionado?"}, avisos.ToArray)
+        Assert.Equal(2, quedan)
+        Assert.DoesNotContain("P9612", claves)
+        Assert.Contains("P9611", claves)
+    End Sub
+
+    ' Operación OP9615 con el estado y la propiedad que haya (o los que siembra la prueba de alta).
+    <Fact>
+    Public Sub OperacionElegidaSeModificaConSuEstadoYSeElimina()
+        AbreEmpresaDemo()
+        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident = 44 AND ctipodoc = 102").Rows.Count = 0 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Operación integradora', 0, 102)")
+        If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 30").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, '1', 'ACTIVO', 30)")
+        If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 91").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, 'PROPIO', 'PROPIO', 91)")
+        Dim estado As Decimal = CDec(Sql("SELECT MAX(ident) FROM tblconceptostk WHERE ctipodoc = 30").Rows(0)(0))
+        Dim propiedad As Decimal = CDec(Sql("SELECT MAX(ident) FROM tblconceptostk WHERE ctipodoc = 91").Rows(0)(0))
+        Sql("DELETE FROM procesos WHERE clave = @p0", "P96")
+        Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P96', 'PROCESO 96', 3600, 0, 0, 0, 0, 0, 0, 1)")
+        Sql("DELETE FROM moldes WHERE cve_molde = @p0", "OP9615")
+        Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, tcambiom, codigo_m, estado, proceso, observacio, propiedad, integrador) VALUES ('OP9615', 'OPERACION 9615', 2, 0, 'OPE-OPE-961-50', @p0, 'P96', '', @p1, 0)", estado, propiedad)
+        Dim frm As New FrmIng03
+        Dim avisos As New List(Of String)
+        Dim rejilla As DataGridView = CType(Campo(frm, "DgvMoldes"), DataGridView)
+        Dim dt As DataTable
+        Using ContestaSi(avisos)
+            frm.Show()
+            rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "OP9615").Cells(0)
+            Escribe(frm, "TxbNombre", "OPERACION MODIFICADA")
+            Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+            dt = Sql("SELECT nombre, estado, propiedad FROM moldes WHERE cve_molde = @p0", "OP9615")
+            rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "OP9615").Cells(0)
+            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+        End Using
+        frm.Hide()
+        Dim quedan As Integer = Sql("SELECT cve_molde FROM moldes WHERE cve_molde = @p0", "OP9615").Rows.Count
+        Sql("DELETE FROM moldes WHERE cve_molde = @p0", "OP9615")
+        BorraSiembra()
+        Assert.Equal({"Desea eliminar la celda seleccionada"}, avisos.ToArray)
+        Assert.Equal("OPERACION MODIFICADA", dt.Rows(0)("nombre").ToString.Trim)
+        Assert.Equal(estado, CDec(dt.Rows(0)("estado")))
+        Assert.Equal(propiedad, CDec(dt.Rows(0)("propiedad")))
+        Assert.Equal(0, quedan)
+    End Sub
+
+    <Fact>
+    Public Sub CentroDadoDeBajaSigueElegidoYEsElQueSeElimina()
+        AbreEmpresaDemo()
+        For Each clave As String In {"MAQ-9621", "MAQ-9622", "MAQ-9623"}
+            Sql("DELETE FROM maquinas WHERE clave = @p0", clave)
+            Sql("INSERT INTO maquinas (clave, nombre, consumo_kw, precio_kw, linea, estado) VALUES (@p0, 'PRENSA BAJA', 0, 0, 0, 0)", clave)
+        Next
+        Dim frm As New FrmIng02
+        Dim avisos As New List(Of String)
+        Dim rejilla As DataGridView = CType(Campo(frm, "DgvMaquinas"), DataGridView)
+        Dim elegida As String
+        Using ContestaSi(avisos)
+            frm.Show()
+            rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "MAQ-9622").Cells(0)
+            Llama(frm, "ToolStripButton7_Click", frm, EventArgs.Empty)
+            elegida = rejilla.CurrentRow.Cells(0).Value.ToString.Trim
+            Llama(frm, "tstElimina_Click", frm, EventArgs.Empty)
+        End Using
+        frm.Hide()
+        Dim quedan As DataTable = Sql("SELECT clave FROM maquinas WHERE clave IN ('MAQ-9621', 'MAQ-9622', 'MAQ-9623') ORDER BY clave")
+        Sql("DELETE FROM maquinas WHERE clave IN ('MAQ-9621', 'MAQ-9622', 'MAQ-9623')")
+        Assert.Equal(2, avisos.Count)
+        Assert.Equal("MAQ-9622", elegida)
+        Assert.Equal({"MAQ-9621", "MAQ-9623"}, quedan.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub GraficoDeLaEstructuraMuestraLaRaizConSuProcesoYSusComponentes()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        ' Sin Dispose: el HandleDestroyed de la forma llama a Dispose y bajo Mono se repite sin fin.
+        Dim frm As New FrmIng14
+        frm.Gcodigo = "PT9603"
+        OdbConnection.GCampo1 = "1"
+        OdbConnection.GCampo3 = "9603"
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            Llama(frm, "FrmIng14_Load", frm, EventArgs.Empty)
+        End Using
+        Dim arbol As AdvancedDataGridView.TreeGridView = CType(Campo(frm, "TreeGridView1"), AdvancedDataGridView.TreeGridView)
+        frm.Hide()
+        BorraSiembra()
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Dim raiz As AdvancedDataGridView.TreeGridNode = arbol.Nodes(0)
+        Assert.Equal("PT9603", raiz.Cells(0).Value)
+        Assert.Equal("PROCESO 96", raiz.Cells(3).Value)
+        ' El componente MP9604 entra 2 veces por pieza.
+        Assert.Equal("MP9604", raiz.Nodes(0).Cells(0).Value)
+        Assert.Equal("MATERIA SIMULADA", raiz.Nodes(0).Cells(1).Value)
+        Assert.Equal(2D, CDec(raiz.Nodes(0).Cells(2).Value))
+    End Sub
+
+    <Fact>
+    Public Sub AlAbrirLaEmpresaTomaLosDecimalesDeUnidadesDeSuConfiguracion()
+        AbreEmpresaDemo()
+        Dim fila As DataTable = Sql("SELECT valor FROM tblconfiguraciontk WHERE ident = 26 AND ctipodoc = 120")
+        If fila.Rows.Count = 0 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (26, 0, 'Decimales', 0, 120)")
+        Sql("UPDATE tblconfiguraciontk SET valor = 3 WHERE ident = 26 AND ctipodoc = 120")
+        OdbConnection.iDecimalesUnidades = 0
+        OdbConnection.sBaseDatos = "CompacWAdmin"
+        Dim empresas As New FrmGen001_Empresas
+        Try
+            empresas.Show()
+            Llama(empresas, "SeleccionaEmpresa")
+        Finally
+            If fila.Rows.Count = 0 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident = 26 AND ctipodoc = 120") Else Sql("UPDATE tblconfiguraciontk SET valor = @p0 WHERE ident = 26 AND ctipodoc = 120", fila.Rows(0)(0))
+            AbreEmpresaDemo()
+        End Try
+        Assert.Equal(3, OdbConnection.iDecimalesUnidades)
+        OdbConnection.iDecimalesUnidades = 0
     End Sub
 
 End Class

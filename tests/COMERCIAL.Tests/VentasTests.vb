@@ -125,6 +125,40 @@ Public Class VentasTests
         Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9182)
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=10", 9915)
     End Sub
+    ' En modo "No. Folio" Consultar queda habilitado; un folio que no existe deja otra vez el panel
+    ' del folio para teclear otro, y el pedido 9183 muestra su bitácora con el cliente del pedido.
+    <Fact>
+    Public Sub EstadoDePedidosConsultaElFolioTecleado()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9183)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9183)
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV')", 9183, Today)
+        Sql("INSERT INTO seguimientolog (cfolio, estado, depto, fecha, tipodoc, serie, partida) VALUES (@p0, 15, 'Tesoreria', @p1, 'P', '', 1)", 9183, Now)
+        Dim frm As New FrmGen05
+        Try
+            frm.Show()
+            Pausa(2)
+            Dim trabajo As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker)
+            CType(Campo(frm, "rbNF"), RadioButton).Checked = True
+            Assert.True(CType(Campo(frm, "tstConsultar"), ToolStripButton).Enabled)
+            CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
+            For Each folio As String In {"9189", "9183"}
+                CType(Campo(frm, "txtFFolio"), TextBox).Text = folio
+                Llama(frm, "tstConsultar_Click", frm, EventArgs.Empty)
+                Espera(Function() Not trabajo.IsBusy)
+                Pausa(1)
+                If folio = "9189" Then Assert.True(CType(Campo(frm, "Panel2"), Panel).Enabled)
+            Next
+            Dim dgv As DataGridView = CType(Campo(frm, "dgvRepFolio"), DataGridView)
+            Assert.Equal(1, dgv.RowCount)
+            Assert.Equal("CLIENTE DEMO SA DE CV", CStr(dgv.Rows(0).Cells("DataGridViewTextBoxColumn15").Value).Trim)
+        Finally
+            frm.Close()
+            Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9183)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9183)
+        End Try
+    End Sub
+
     ' Hoja de embarque liberada (doc_embarque/mov_embarque, como las escribe FrmEmb01) de un pedido en el
     ' host; "Facturar" la carga y "Guardar" da de alta la factura con el SDK y marca la partida del embarque.
     Private Shared Sub SiembraEmbarque(folio As Integer)
@@ -304,6 +338,46 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' Una sola entrega de 3 de las 10 piezas: Guardar avisa que el total es menor y deja la forma
+    ' desbloqueada; se agrega otra de 7 y se guardan.
+    <Fact>
+    Public Sub EntregasParcialesSeCorrigenTrasUnTotalMenor()
+        AbreEmpresaDemo()
+        SiembraPedido(9403)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Try
+            EnCulturaMx(Sub()
+                            Dim frm As FrmVts03 = AbreEnvios(9403)
+                            Dim guarda = Sub()
+                                             Llama(frm, "tstGuardarCambiosEP_Click", frm, EventArgs.Empty)
+                                             Espera(Function() Not CType(Campo(frm, "BackgroundWorker5"), ComponentModel.BackgroundWorker).IsBusy)
+                                             Pausa(0.5)
+                                         End Sub
+                            For Each parte In {New With {.cant = "3", .dias = 5}, New With {.cant = "7", .dias = 12}}
+                                CType(Campo(frm, "dtpDFechaEP"), DateTimePicker).Value = Today.AddDays(parte.dias)
+                                CType(Campo(frm, "txtDCantPar"), TextBox).Text = parte.cant
+                                Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
+                                guarda()
+                                If parte.cant = "3" Then
+                                    Assert.Equal("El total de unidades parciales no puede ser menor que lo solicitado por el cliente", CType(Campo(frm, "lblMensajes"), Label).Text)
+                                    Assert.True(CType(Campo(frm, "pnlDPartida"), Panel).Enabled)
+                                End If
+                            Next
+                            ' la rejilla muestra las entregas guardadas, ya con su ident
+                            Dim entregas As DataGridView = CType(Campo(frm, "dgvEntregasP"), DataGridView)
+                            Assert.Equal(2, entregas.RowCount)
+                            Assert.True(entregas.Rows.Cast(Of DataGridViewRow).All(Function(r) Not IsDBNull(r.Cells("ident").Value)))
+                            frm.Close()
+                        End Sub)
+            Assert.Empty(avisos)
+            Assert.Equal(2, Sql("SELECT CANTIDAD FROM log_entregas_parciales WHERE FPEDIDO=@p0", 9403).Rows.Count)
+        Finally
+            t.Stop()
+            BorraPedido(9403)
+        End Try
+    End Sub
+
     ' "Guardar" lleva los cambios del pedido y de su partida al host y, con la clave y dos "Sí", las fechas
     ' nuevas del cliente (fecha_cliente) y de entrega (partida y planeación).
     <Fact>
@@ -329,10 +403,9 @@ Public Class VentasTests
                             Llama(frm, "tstGuardarCambiosP_Click", frm, EventArgs.Empty)
                             Espera(Function() guardado)
                             preguntas = avisos.ToArray()
-                            frm.Close()
-                            ' al cerrarse en reposo (datCargados = 1) la forma vuelve a leer las partidas en BackgroundWorker2,
-                            ' que termina sobre la forma cerrada con un aviso: se espera aquí para que no caiga en otra prueba
-                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
+                            ' Salir cierra la forma sin volver a leer las partidas de la rejilla que se vacía
+                            Llama(frm, "tstSalir_Click", frm, EventArgs.Empty)
+                            Assert.False(CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
                         End Sub)
             Assert.Equal({"¿Desea modificar la fecha del cliente?", "¿Desea modificar la fecha de entrega nueva?"}, preguntas)
             Dim pedido As DataRow = Sql("SELECT CTEXTOEXTRA1, COBSERVACIONES FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9410).Rows(0)

@@ -324,9 +324,9 @@ Partial Class FrmIng20
         Me.Panel5.Controls.Add(Me.Label8)
         Me.Panel5.Controls.Add(Me.rdoProducto)
         Me.Panel5.Controls.Add(Me.rdoMolde)
-        Me.Panel5.Controls.Add(Me.Panel4)
         Me.Panel5.Controls.Add(Me.Label9)
         Me.Panel5.Controls.Add(Me.txtDatBuscar)
+        Me.Panel5.Controls.Add(Me.Panel4)
         Me.Panel5.Location = New System.Drawing.Point(620, 139)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.Size = New System.Drawing.Size(717, 22)
@@ -380,9 +380,9 @@ Partial Class FrmIng20
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(131, -12)
+        Me.Panel4.Location = New System.Drawing.Point(352, 0)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(528, 25)
+        Me.Panel4.Size = New System.Drawing.Size(312, 20)
         Me.Panel4.TabIndex = 7
         '
         'Label9
@@ -401,7 +401,7 @@ Partial Class FrmIng20
         Me.txtDatBuscar.BackColor = System.Drawing.SystemColors.Control
         Me.txtDatBuscar.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDatBuscar.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDatBuscar.Location = New System.Drawing.Point(355, -15)
+        Me.txtDatBuscar.Location = New System.Drawing.Point(355, 3)
         Me.txtDatBuscar.Name = "txtDatBuscar"
         Me.txtDatBuscar.Size = New System.Drawing.Size(306, 14)
         Me.txtDatBuscar.TabIndex = 0
@@ -605,8 +605,8 @@ Partial Class FrmIng20
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1907, 965)
         Me.Controls.Add(Me.dgvMolMaq)
-        Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Panel5)
+        Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.pnlMenu)
         Me.Controls.Add(Me.pnlMsg)
         Me.Name = "FrmIng20"

@@ -229,13 +229,13 @@ Partial Class FrmIng18
         '
         Me.Panel4.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel4.Controls.Add(Me.Panel7)
         Me.Panel4.Controls.Add(Me.txtNombreMolde)
+        Me.Panel4.Controls.Add(Me.Panel7)
         Me.Panel4.Controls.Add(Me.Label4)
         Me.Panel4.Controls.Add(Me.cmdF3Molde)
         Me.Panel4.Controls.Add(Me.Label5)
-        Me.Panel4.Controls.Add(Me.Panel8)
         Me.Panel4.Controls.Add(Me.txtBusquedaMolde)
+        Me.Panel4.Controls.Add(Me.Panel8)
         Me.Panel4.Location = New System.Drawing.Point(4, 85)
         Me.Panel4.Name = "Panel4"
         Me.Panel4.Size = New System.Drawing.Size(386, 50)
@@ -336,13 +336,13 @@ Partial Class FrmIng18
         '
         Me.Panel3.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Controls.Add(Me.Panel5)
         Me.Panel3.Controls.Add(Me.txtNombreProductos)
+        Me.Panel3.Controls.Add(Me.Panel5)
         Me.Panel3.Controls.Add(Me.Label2)
         Me.Panel3.Controls.Add(Me.cmdF3Productos)
         Me.Panel3.Controls.Add(Me.Label6)
-        Me.Panel3.Controls.Add(Me.Panel6)
         Me.Panel3.Controls.Add(Me.txtBusquedaProductos)
+        Me.Panel3.Controls.Add(Me.Panel6)
         Me.Panel3.Location = New System.Drawing.Point(407, 55)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(495, 49)

@@ -34,7 +34,7 @@ Partial Public Class FrmCos01
                 Formato = Formato & "0"
             Next
             Formato = "0." & Formato
-            With Hoja.Range(String.Concat("A", 2, ":J", 2))
+            With Hoja.Range("A" & 2 & ":J" & 2)
                 .MergeCells = True
                 .HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
                 .Font.Size = 12
@@ -43,7 +43,7 @@ Partial Public Class FrmCos01
                 .Interior.Color = RGB(255, 207, 51)
             End With
             Hoja.Cells(1, 4) = String.Concat(txtCodigoP.Text, " --> ", txtNombreP.Text)
-            With Hoja.Range(String.Concat("A", 3, ":J", 3))
+            With Hoja.Range("A" & 3 & ":J" & 3)
                 .MergeCells = True
                 .HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
                 .Font.Size = 9
@@ -86,7 +86,7 @@ Partial Public Class FrmCos01
             MpMe(dgvMateriaPrima, j, NumInicio, Hoja, 28, 1)
             ' This becomes "=F<raw-material row>+F<packaging row>", for example "=F20+F30", once
             ' the second part is appended below.
-            costoDirec = String.Concat(costoDirec, "=F", renExcel, "+")
+            costoDirec = costoDirec & "=F" & renExcel & "+"
             j = 30
             renExcel += 1
             encabezado(dgvEmpaque, j, Hoja, lblMatEmp.Text, 2)

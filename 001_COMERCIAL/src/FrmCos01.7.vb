@@ -27,9 +27,9 @@ Partial Public Class FrmCos01
 
     End Function
     Private Sub pintaCell(ByRef ren1 As Integer, ByRef col1 As Integer, ByRef Hoja As Excel.Worksheet, Optional ByRef azul As Integer = 255, Optional ByRef rojo As Integer = 255, Optional ByRef verde As Integer = 255)
-        ' FromArgb takes red, green, blue in that order, so the first argument fills the red
-        ' channel whatever the parameter is called.
-        Hoja.range(Hoja.Cells(ren1, col1), Hoja.Cells(ren1, col1)).Interior.Color() = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(azul, rojo, verde))
+        ' RGB takes red, green, blue in that order (a value above 255 counts as 255), so the first
+        ' argument fills the red channel whatever the parameter is called.
+        Hoja.range(Hoja.Cells(ren1, col1), Hoja.Cells(ren1, col1)).Interior.Color() = RGB(azul, rojo, verde)
         Hoja.range(Hoja.Cells(ren1, col1), Hoja.Cells(ren1, col1)).BorderAround(, 3, 16, )
     End Sub
     ''' <summary>

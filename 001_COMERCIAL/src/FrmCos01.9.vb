@@ -95,12 +95,13 @@ Partial Public Class FrmCos01
 
     Public Function sumaGrid(ByRef dataGrid As DataGridView) As Double
         Dim suma As Double = 0
-        For K As Integer = 0 To dataGrid.RowCount - 2 Step 1
+        ' Sums the importe column (5) of every row.
+        For K As Integer = 0 To dataGrid.RowCount - 1 Step 1
             Dim precioVal As Double
-            If dataGrid.Item(1, K).Value Is DBNull.Value Then
+            If dataGrid.Item(5, K).Value Is DBNull.Value Then
                 precioVal = 0
             Else
-                precioVal = dataGrid.Item(1, K).Value
+                precioVal = dataGrid.Item(5, K).Value
             End If
 
             suma = FormatNumber(suma + precioVal, txtDecimal.Text, TriState.True, TriState.True, TriState.False)

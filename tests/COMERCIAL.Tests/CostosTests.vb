@@ -290,7 +290,8 @@ Public Class CostosTests
     End Sub
 
     ' Trabajo (Simulador): código tecleado, cantidad 100 por la tecla, Calcular: componentes,
-    ' materia prima y empaque salen de la estructura del producto.
+    ' materia prima y empaque salen de la estructura del producto; Afectar deja el costo como
+    ' costo estándar del producto (método de costeo 7).
     <Fact>
     Public Sub SimuladorCalculaLaEstructuraDelProducto()
         AbreEmpresaDemo()
@@ -312,8 +313,13 @@ Public Class CostosTests
             Assert.Equal("PT9744", frm.DgvComponentes.Rows(0).Cells(0).Value)
             Assert.Equal("MP9745", frm.dgvMateriaPrima.Rows(0).Cells(0).Value)
             Assert.Equal("EM9746", frm.dgvEmpaque.Rows(0).Cells(0).Value)
+            ' 100 piezas más 5 % de merma: 52.5 de resina a 4 y 100 cajas a 2.
+            Assert.Equal(410.0, CDbl(frm.txtCostoProd.Text))
+            Sql("UPDATE admProductos SET CMETODOCOSTEO = 7 WHERE CIDPRODUCTO = 9744")
+            frm.tsbAfecta.PerformClick()
         End Using
         Assert.Empty(avisos)
+        Assert.Equal(410.0, CDbl(Sql("SELECT CCOSTOESTANDAR FROM admProductos WHERE CIDPRODUCTO = 9744")(0)(0)))
         BorraEstructura()
     End Sub
 

@@ -135,9 +135,9 @@ Partial Class FrmUti01
         Me.grb01.Controls.Add(Me.grb02)
         Me.grb01.Controls.Add(Me.Label2)
         Me.grb01.Controls.Add(Me.pgbProceso)
-        Me.grb01.Location = New System.Drawing.Point(1, 60)
+        Me.grb01.Location = New System.Drawing.Point(1, 70)
         Me.grb01.Name = "grb01"
-        Me.grb01.Size = New System.Drawing.Size(254, 371)
+        Me.grb01.Size = New System.Drawing.Size(436, 402)
         Me.grb01.TabIndex = 29
         Me.grb01.TabStop = False
         '
@@ -150,9 +150,9 @@ Partial Class FrmUti01
         Me.grb03.Controls.Add(Me.btnAgregaTodo)
         Me.grb03.Controls.Add(Me.btnAgregaUno)
         Me.grb03.Controls.Add(Me.Panel32)
-        Me.grb03.Location = New System.Drawing.Point(-170, 266)
+        Me.grb03.Location = New System.Drawing.Point(6, 164)
         Me.grb03.Name = "grb03"
-        Me.grb03.Size = New System.Drawing.Size(424, 105)
+        Me.grb03.Size = New System.Drawing.Size(424, 178)
         Me.grb03.TabIndex = 36
         Me.grb03.TabStop = False
         '
@@ -165,12 +165,12 @@ Partial Class FrmUti01
         Me.dgvDestino.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.dgvDestino.ColumnHeadersVisible = False
         Me.dgvDestino.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn2})
-        Me.dgvDestino.Location = New System.Drawing.Point(297, 30)
+        Me.dgvDestino.Location = New System.Drawing.Point(239, 30)
         Me.dgvDestino.Name = "dgvDestino"
         Me.dgvDestino.ReadOnly = True
         Me.dgvDestino.RowHeadersVisible = False
         Me.dgvDestino.RowHeadersWidth = 20
-        Me.dgvDestino.Size = New System.Drawing.Size(115, 63)
+        Me.dgvDestino.Size = New System.Drawing.Size(170, 139)
         Me.dgvDestino.TabIndex = 30
         '
         'DataGridViewTextBoxColumn1
@@ -199,13 +199,13 @@ Partial Class FrmUti01
         Me.dgvFuente.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.dgvFuente.ColumnHeadersVisible = False
         Me.dgvFuente.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.cOrdProd, Me.cIdent})
-        Me.dgvFuente.Location = New System.Drawing.Point(-188, 29)
+        Me.dgvFuente.Location = New System.Drawing.Point(15, 30)
         Me.dgvFuente.Name = "dgvFuente"
         Me.dgvFuente.ReadOnly = True
         Me.dgvFuente.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
         Me.dgvFuente.RowHeadersVisible = False
         Me.dgvFuente.RowHeadersWidth = 46
-        Me.dgvFuente.Size = New System.Drawing.Size(335, 63)
+        Me.dgvFuente.Size = New System.Drawing.Size(170, 139)
         Me.dgvFuente.TabIndex = 35
         '
         'cOrdProd
@@ -228,7 +228,7 @@ Partial Class FrmUti01
         'btnRegresaTodo
         '
         Me.btnRegresaTodo.Image = My.Resources.Resources.devolverTodo
-        Me.btnRegresaTodo.Location = New System.Drawing.Point(253, 56)
+        Me.btnRegresaTodo.Location = New System.Drawing.Point(195, 136)
         Me.btnRegresaTodo.Name = "btnRegresaTodo"
         Me.btnRegresaTodo.Size = New System.Drawing.Size(36, 33)
         Me.btnRegresaTodo.TabIndex = 31
@@ -237,7 +237,7 @@ Partial Class FrmUti01
         'btnRegresaUno
         '
         Me.btnRegresaUno.Image = My.Resources.Resources.devolverUno
-        Me.btnRegresaUno.Location = New System.Drawing.Point(253, 19)
+        Me.btnRegresaUno.Location = New System.Drawing.Point(195, 102)
         Me.btnRegresaUno.Name = "btnRegresaUno"
         Me.btnRegresaUno.Size = New System.Drawing.Size(36, 31)
         Me.btnRegresaUno.TabIndex = 34
@@ -246,7 +246,7 @@ Partial Class FrmUti01
         'btnAgregaTodo
         '
         Me.btnAgregaTodo.Image = My.Resources.Resources.agregarTodo
-        Me.btnAgregaTodo.Location = New System.Drawing.Point(-134, 57)
+        Me.btnAgregaTodo.Location = New System.Drawing.Point(195, 64)
         Me.btnAgregaTodo.Name = "btnAgregaTodo"
         Me.btnAgregaTodo.Size = New System.Drawing.Size(34, 35)
         Me.btnAgregaTodo.TabIndex = 32
@@ -255,7 +255,7 @@ Partial Class FrmUti01
         'btnAgregaUno
         '
         Me.btnAgregaUno.Image = My.Resources.Resources.AgregarUno
-        Me.btnAgregaUno.Location = New System.Drawing.Point(-134, 19)
+        Me.btnAgregaUno.Location = New System.Drawing.Point(195, 30)
         Me.btnAgregaUno.Name = "btnAgregaUno"
         Me.btnAgregaUno.Size = New System.Drawing.Size(34, 31)
         Me.btnAgregaUno.TabIndex = 33
@@ -269,9 +269,9 @@ Partial Class FrmUti01
         Me.Panel32.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel32.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel32.Controls.Add(Me.rdbLibre)
-        Me.Panel32.Location = New System.Drawing.Point(-188, 0)
+        Me.Panel32.Location = New System.Drawing.Point(3, 0)
         Me.Panel32.Name = "Panel32"
-        Me.Panel32.Size = New System.Drawing.Size(335, 22)
+        Me.Panel32.Size = New System.Drawing.Size(418, 22)
         Me.Panel32.TabIndex = 1
         '
         'rdbLibre
@@ -280,9 +280,9 @@ Partial Class FrmUti01
         Me.rdbLibre.BackColor = System.Drawing.Color.Transparent
         Me.rdbLibre.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbLibre.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbLibre.Location = New System.Drawing.Point(-581, 8)
+        Me.rdbLibre.Location = New System.Drawing.Point(6, 1)
         Me.rdbLibre.Name = "rdbLibre"
-        Me.rdbLibre.Size = New System.Drawing.Size(150, 30)
+        Me.rdbLibre.Size = New System.Drawing.Size(150, 20)
         Me.rdbLibre.TabIndex = 3
         Me.rdbLibre.TabStop = True
         Me.rdbLibre.Text = "Selección libre"
@@ -299,9 +299,9 @@ Partial Class FrmUti01
         Me.GroupBox1.Controls.Add(Me.Label7)
         Me.GroupBox1.Controls.Add(Me.Label13)
         Me.GroupBox1.Controls.Add(Me.Panel30)
-        Me.GroupBox1.Location = New System.Drawing.Point(0, 114)
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 12)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(104, 147)
+        Me.GroupBox1.Size = New System.Drawing.Size(424, 70)
         Me.GroupBox1.TabIndex = 30
         Me.GroupBox1.TabStop = False
         '
@@ -313,7 +313,7 @@ Partial Class FrmUti01
         Me.btnFin.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnFin.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnFin.Location = New System.Drawing.Point(-47, 118)
+        Me.btnFin.Location = New System.Drawing.Point(359, 41)
         Me.btnFin.Name = "btnFin"
         Me.btnFin.Size = New System.Drawing.Size(20, 21)
         Me.btnFin.TabIndex = 36
@@ -326,7 +326,7 @@ Partial Class FrmUti01
         Me.txtOrdFin.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtOrdFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtOrdFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtOrdFin.Location = New System.Drawing.Point(-166, 85)
+        Me.txtOrdFin.Location = New System.Drawing.Point(264, 42)
         Me.txtOrdFin.Name = "txtOrdFin"
         Me.txtOrdFin.Size = New System.Drawing.Size(92, 19)
         Me.txtOrdFin.TabIndex = 34
@@ -339,7 +339,7 @@ Partial Class FrmUti01
         Me.btnInicio.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnInicio.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnInicio.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnInicio.Location = New System.Drawing.Point(-47, 31)
+        Me.btnInicio.Location = New System.Drawing.Point(158, 41)
         Me.btnInicio.Name = "btnInicio"
         Me.btnInicio.Size = New System.Drawing.Size(20, 20)
         Me.btnInicio.TabIndex = 35
@@ -352,7 +352,7 @@ Partial Class FrmUti01
         Me.txtOrdInicio.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtOrdInicio.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtOrdInicio.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtOrdInicio.Location = New System.Drawing.Point(-165, 0)
+        Me.txtOrdInicio.Location = New System.Drawing.Point(62, 42)
         Me.txtOrdInicio.Name = "txtOrdInicio"
         Me.txtOrdInicio.Size = New System.Drawing.Size(93, 19)
         Me.txtOrdInicio.TabIndex = 28
@@ -363,7 +363,7 @@ Partial Class FrmUti01
         Me.Label18.BackColor = System.Drawing.Color.Transparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label18.Location = New System.Drawing.Point(10, 2)
+        Me.Label18.Location = New System.Drawing.Point(62, 28)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(85, 13)
         Me.Label18.TabIndex = 17
@@ -375,7 +375,7 @@ Partial Class FrmUti01
         Me.Label19.BackColor = System.Drawing.Color.Transparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label19.Location = New System.Drawing.Point(-178, 87)
+        Me.Label19.Location = New System.Drawing.Point(220, 45)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(38, 13)
         Me.Label19.TabIndex = 13
@@ -387,7 +387,7 @@ Partial Class FrmUti01
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(-168, 122)
+        Me.Label7.Location = New System.Drawing.Point(264, 28)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(85, 13)
         Me.Label7.TabIndex = 26
@@ -399,7 +399,7 @@ Partial Class FrmUti01
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label13.Location = New System.Drawing.Point(-169, 4)
+        Me.Label13.Location = New System.Drawing.Point(15, 45)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(39, 13)
         Me.Label13.TabIndex = 25
@@ -413,9 +413,9 @@ Partial Class FrmUti01
         Me.Panel30.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel30.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel30.Controls.Add(Me.rdbFolio)
-        Me.Panel30.Location = New System.Drawing.Point(-189, 0)
+        Me.Panel30.Location = New System.Drawing.Point(3, 0)
         Me.Panel30.Name = "Panel30"
-        Me.Panel30.Size = New System.Drawing.Size(321, 22)
+        Me.Panel30.Size = New System.Drawing.Size(418, 22)
         Me.Panel30.TabIndex = 0
         '
         'rdbFolio
@@ -426,7 +426,7 @@ Partial Class FrmUti01
         Me.rdbFolio.Checked = True
         Me.rdbFolio.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFolio.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFolio.Location = New System.Drawing.Point(-531, 7)
+        Me.rdbFolio.Location = New System.Drawing.Point(6, 1)
         Me.rdbFolio.Name = "rdbFolio"
         Me.rdbFolio.Size = New System.Drawing.Size(142, 20)
         Me.rdbFolio.TabIndex = 29
@@ -441,9 +441,9 @@ Partial Class FrmUti01
         Me.grb02.Controls.Add(Me.dtpFechaF)
         Me.grb02.Controls.Add(Me.dtpFechaI)
         Me.grb02.Controls.Add(Me.Panel31)
-        Me.grb02.Location = New System.Drawing.Point(-130, 97)
+        Me.grb02.Location = New System.Drawing.Point(6, 88)
         Me.grb02.Name = "grb02"
-        Me.grb02.Size = New System.Drawing.Size(370, 128)
+        Me.grb02.Size = New System.Drawing.Size(424, 70)
         Me.grb02.TabIndex = 37
         Me.grb02.TabStop = False
         '
@@ -453,7 +453,7 @@ Partial Class FrmUti01
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(259, 69)
+        Me.Label21.Location = New System.Drawing.Point(160, 28)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(52, 14)
         Me.Label21.TabIndex = 25
@@ -465,7 +465,7 @@ Partial Class FrmUti01
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(1, 34)
+        Me.Label20.Location = New System.Drawing.Point(15, 28)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(65, 13)
         Me.Label20.TabIndex = 24
@@ -474,7 +474,7 @@ Partial Class FrmUti01
         'dtpFechaF
         '
         Me.dtpFechaF.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpFechaF.Location = New System.Drawing.Point(143, 97)
+        Me.dtpFechaF.Location = New System.Drawing.Point(160, 42)
         Me.dtpFechaF.Name = "dtpFechaF"
         Me.dtpFechaF.Size = New System.Drawing.Size(109, 23)
         Me.dtpFechaF.TabIndex = 25
@@ -482,7 +482,7 @@ Partial Class FrmUti01
         'dtpFechaI
         '
         Me.dtpFechaI.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaI.Location = New System.Drawing.Point(-155, -8)
+        Me.dtpFechaI.Location = New System.Drawing.Point(15, 42)
         Me.dtpFechaI.Name = "dtpFechaI"
         Me.dtpFechaI.Size = New System.Drawing.Size(110, 23)
         Me.dtpFechaI.TabIndex = 27
@@ -495,9 +495,9 @@ Partial Class FrmUti01
         Me.Panel31.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel31.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel31.Controls.Add(Me.rdbFecha)
-        Me.Panel31.Location = New System.Drawing.Point(14, 0)
+        Me.Panel31.Location = New System.Drawing.Point(3, 0)
         Me.Panel31.Name = "Panel31"
-        Me.Panel31.Size = New System.Drawing.Size(345, 18)
+        Me.Panel31.Size = New System.Drawing.Size(418, 22)
         Me.Panel31.TabIndex = 36
         '
         'rdbFecha
@@ -506,7 +506,7 @@ Partial Class FrmUti01
         Me.rdbFecha.BackColor = System.Drawing.Color.Transparent
         Me.rdbFecha.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFecha.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFecha.Location = New System.Drawing.Point(-560, 1)
+        Me.rdbFecha.Location = New System.Drawing.Point(6, 3)
         Me.rdbFecha.Name = "rdbFecha"
         Me.rdbFecha.Size = New System.Drawing.Size(134, 16)
         Me.rdbFecha.TabIndex = 28
@@ -518,14 +518,14 @@ Partial Class FrmUti01
         '
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.Location = New System.Drawing.Point(-574, 8)
+        Me.Label2.Location = New System.Drawing.Point(12, 348)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(121, 17)
         Me.Label2.TabIndex = 3
         '
         'pgbProceso
         '
-        Me.pgbProceso.Location = New System.Drawing.Point(-115, 180)
+        Me.pgbProceso.Location = New System.Drawing.Point(15, 372)
         Me.pgbProceso.Name = "pgbProceso"
         Me.pgbProceso.Size = New System.Drawing.Size(394, 22)
         Me.pgbProceso.TabIndex = 37
@@ -537,9 +537,9 @@ Partial Class FrmUti01
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(-169, -178)
+        Me.pnlMsg.Location = New System.Drawing.Point(3, 40)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(277, 20)
+        Me.pnlMsg.Size = New System.Drawing.Size(277, 28)
         Me.pnlMsg.TabIndex = 51
         '
         'picMensajes
@@ -547,7 +547,7 @@ Partial Class FrmUti01
         Me.picMensajes.BackColor = System.Drawing.Color.Transparent
         Me.picMensajes.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.picMensajes.Image = My.Resources.Resources.loading
-        Me.picMensajes.Location = New System.Drawing.Point(-581, -8)
+        Me.picMensajes.Location = New System.Drawing.Point(0, 0)
         Me.picMensajes.Name = "picMensajes"
         Me.picMensajes.Size = New System.Drawing.Size(36, 28)
         Me.picMensajes.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
@@ -561,7 +561,7 @@ Partial Class FrmUti01
         Me.LblInfo.BackColor = System.Drawing.Color.Transparent
         Me.LblInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.LblInfo.ForeColor = System.Drawing.Color.Tomato
-        Me.LblInfo.Location = New System.Drawing.Point(-538, -7)
+        Me.LblInfo.Location = New System.Drawing.Point(36, 5)
         Me.LblInfo.Name = "LblInfo"
         Me.LblInfo.Size = New System.Drawing.Size(24, 18)
         Me.LblInfo.TabIndex = 1
@@ -586,7 +586,7 @@ Partial Class FrmUti01
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(255, 432)
+        Me.ClientSize = New System.Drawing.Size(440, 476)
         Me.Controls.Add(Me.pnlMsg)
         Me.Controls.Add(Me.grb01)
         Me.Controls.Add(Me.pnlMenu)

@@ -89,7 +89,11 @@ Public Class frmRptCopper
                     ' Runs once per result row and is read only by the branches other than "1-OP
                     ' CINTAS", always as row 0. When the lookup finds nothing, dtTablaD(0) throws,
                     ' the Catch below shows the message and no further rows are written.
-                    dtTablaD = iCLSdevuelveDts.DevuelveDTS("ccodigoc01,mgw10008.crazonso01", "mgw10008 INNER JOIN mgw10002 ON mgw10008.cidclien01=mgw10002.cidclien01", "WHERE cfolio=" & dtTabla(I).Item(1) & " AND ciddocum02=2").Tables(0)
+                    If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                        dtTablaD = iCLSdevuelveDts.DevuelveDTS("ccodigoc01,mgw10008.crazonso01", "mgw10008 INNER JOIN mgw10002 ON mgw10008.cidclien01=mgw10002.cidclien01", "WHERE cfolio=" & dtTabla(I).Item(4) & " AND ciddocum02=2").Tables(0)
+                    Else
+                        dtTablaD = ClsFuncionesTK.ConsultaParametros("SELECT C.CCODIGOCLIENTE ccodigoc01, D.CRAZONSOCIAL crazonso01 FROM admDocumentos D INNER JOIN admClientes C ON D.CIDCLIENTEPROVEEDOR=C.CIDCLIENTEPROVEEDOR WHERE D.CFOLIO=@p0 AND D.CIDDOCUMENTODE=2", dtTabla(I).Item(4))
+                    End If
                     If Me.cmbArchivo.Text.Trim = "1-OP CINTAS" Then
                         ' Row 0 fills the template sheet itself. Every later row gets a new sheet
                         ' named after the template plus the row index, e.g. "2-CONFORMADO3" for I

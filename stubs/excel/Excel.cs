@@ -2,7 +2,8 @@
 // 001 and by ClsAutomatizacionOffice. Only the members those files call. Workbooks are real
 // .xlsx files, written and read through ClosedXML; no Excel is needed. What Excel would only
 // show on screen is done here as follows: Application.Visible = True saves every workbook not
-// yet saved to the temp folder as LibroN.xlsx and asks the desktop to open it; Quit does nothing.
+// yet saved (or opened from a file and not saved since) to the temp folder as LibroN.xlsx and asks
+// the desktop to open it; Quit does nothing.
 // Workbook.ExportAsFixedFormat writes a real PDF, but a plain one: the text of each sheet's used
 // cells in rows and columns (Courier), without borders, colours, merges or images.
 using System;
@@ -56,7 +57,7 @@ namespace Microsoft.Office.Interop.Excel
                 if (!value) return;
                 foreach (Workbook libro in Libros)
                 {
-                    if (libro.FullName == null) libro.GuardarTemporal();
+                    if (libro.FullName == null || libro.DeArchivo) libro.GuardarTemporal();
                     try
                     {
                         System.Diagnostics.Process.Start(new System.Diagnostics.ProcessStartInfo(libro.FullName) { UseShellExecute = true });
@@ -109,6 +110,7 @@ namespace Microsoft.Office.Interop.Excel
             App = app;
             Xl = xl;
             FullName = ruta;
+            DeArchivo = ruta != null;
             Worksheets = new Sheets(this);
             HojaActiva = Hoja(xl.Worksheets.First());
         }
@@ -117,6 +119,9 @@ namespace Microsoft.Office.Interop.Excel
 
         // Path of the file the workbook was opened from or last saved to; Nothing before that.
         public string FullName { get; private set; }
+
+        // Opened from a file (a template) and not saved since: shown, it goes to a new file.
+        internal bool DeArchivo;
 
         internal Worksheet Hoja(IXLWorksheet ws)
         {
@@ -140,6 +145,7 @@ namespace Microsoft.Office.Interop.Excel
             string ruta = Path.GetFullPath(Convert.ToString(Filename));
             Xl.SaveAs(ruta);
             FullName = ruta;
+            DeArchivo = false;
         }
 
         internal void GuardarTemporal()

@@ -199,7 +199,7 @@ Partial Class FrmRptIng24
             coma = Texto.IndexOf(",")
             StrIdPrimero = CLng(Texto.Substring(0, coma)).ToString()
 
-            ' These are the same queries as in llenarFiltros, with one extra filter: ident or
+            ' These are the same queries as in llenarFiltros, with one extra filter: orden or
             ' iddocto must be >= StrIdPrimero. This keeps the end list from offering entries below
             ' the chosen start.
             If lblTitulo.Text = "General" Then
@@ -242,14 +242,14 @@ Partial Class FrmRptIng24
                             "RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc))) as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                        "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident inner join MGW10010 m on p.cidmovim01 = m.CIDMOVIM01 inner join MGW10008 d on m.CIDDOCUM01 = d.CIDDOCUM01",
-                                                       "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND p.ident >= " & StrIdPrimero & " AND d.CIDCONCE01 = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
+                                                       "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND p.orden >= " & StrIdPrimero & " AND d.CIDCONCE01 = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
                                                         ModoConexion.Visual).Tables(0)
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
                                "DISTINCT IIF (p.seriedoc='', RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)), " &
                                "RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc))) as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                      "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                      " ON s.estado = c.ident",
-                                                     "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND p.ident >= " & StrIdPrimero & " AND s.estado >= 21 ORDER BY p.ident",
+                                                     "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND p.orden >= " & StrIdPrimero & " AND s.estado >= 21 ORDER BY p.ident",
                                                      ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioP = iCLSdevuelveDts.DevuelveDTS("" &
@@ -257,14 +257,14 @@ Partial Class FrmRptIng24
                         "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                      "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                      " ON s.estado = c.ident inner join admMovimientos m on p.cidmovim01 = m.CIDMOVIMIENTO inner join admDocumentos d on m.CIDDOCUMENTO = d.CIDDOCUMENTO",
-                                                     "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND p.ident >= " & StrIdPrimero & " AND d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
+                                                     "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND p.orden >= " & StrIdPrimero & " AND d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
                                                      ModoConexion.Servidor).Tables(0)
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
                         "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
                         "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                       "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident",
-                                                      "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND p.ident >= " & StrIdPrimero & " AND s.estado >= 21  ORDER BY p.ident",
+                                                      "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'OP' AND p.orden >= " & StrIdPrimero & " AND s.estado >= 21  ORDER BY p.ident",
                                                       ModoConexion.Visual).Tables(0)
                 End If
 

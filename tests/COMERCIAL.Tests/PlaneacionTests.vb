@@ -91,7 +91,7 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             Dim reporte As DataGridView = CType(Campo(frm, "dgvReporte"), DataGridView)
             Assert.Equal(1, reporte.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-            Assert.Equal("01/15/2030", reporte.Rows(0).Cells(1).Value)
+            Assert.Equal(New Date(2030, 1, 15), reporte.Rows(0).Cells(1).Value)
             Assert.Equal("Abierta", reporte.Rows(0).Cells(6).Value)
             Assert.Equal("Activa", reporte.Rows(0).Cells(7).Value)
         End Using

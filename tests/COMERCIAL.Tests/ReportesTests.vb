@@ -1,7 +1,7 @@
 Imports Xunit
 
-' Reportes: hoja de producto / etiquetas (FrmGen11), bitácora de producción (FrmGen09) y los datos
-' del visualizador gráfico (FrmGen29). Folios 9550–9599.
+' Reportes: hoja de producto / etiquetas (FrmGen11), bitácora de producción (FrmGen09), los datos
+' del visualizador gráfico (FrmGen29) y los reportes del menú Reportes. Folios 9550–9599.
 Public Class ReportesTests
 
     ' Un renglón de plan de la orden (sección 1, máquina y molde) con las fechas como las guarda el plan (texto).
@@ -71,5 +71,281 @@ Public Class ReportesTests
         Finally
             BorraPlan(9551)
         End Try
+    End Sub
+    ' Dos órdenes de PT001 (10 y 6, la segunda con folio de letras) con su materia prima MP001
+    ' (20 consumida 5 y 12 consumida 2), su documento OP, su proceso y máquina, y seguimiento
+    ' terminado (estado 9563). Devuelve los ident de las dos órdenes.
+    Private Shared Function SiembraOrdenes() As Integer()
+        BorraOrdenes()
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9569, 'P9569', 'PROCESO 9569')")
+        Sql("INSERT INTO maquinas (clave, nombre) VALUES ('MAQ9569', 'MAQUINA 9569')")
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9563, 'T', 'TERMINADA', 9563)")
+        Dim idents As New List(Of Integer)
+        For Each o As Object() In {New Object() {9564, "", 10, 20, 5}, New Object() {9565, "-P01-000000001", 6, 12, 2}}
+            Sql("INSERT INTO transacciodocto (iddocto, concep, folio, fecha, serie, muestra, codcteprov) VALUES (@p0, 'OP', @p0, '05/03/2030', '', 0, 'C001')", o(0))
+            Sql("INSERT INTO transacciomovi (idmovi, iddocto, consec, unidades, codprod, idprod) VALUES (@p0, @p0, 1, @p1, 'PT001', 1)", o(0), o(2))
+            Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, unidad, cantidad, producir, reservado, salida_act, ent_prod, cidmovim01, orden, folio, seriedoc, serie, tipodoc, cnombrep01, proceso, maquina, bactiva, bcierrecos, bestatus, sufijo, cantidad_u) " &
+                "VALUES ('0', 'O' || @p0, 1, 1, '1', @p2, @p2, 0, 0, 0, @p0, @p0, @p1, '', '1', 'OP', 'PRODUCTO TERMINADO UNO', 'P9569', 'MAQ9569', 0, 0, 0, 1, 1)", o(0), o(1), o(2))
+            Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, unidad, cantidad, producir, reservado, salida_act, ent_prod, orden, folio, seriedoc, serie, tipodoc, cnombrep01, proceso, bactiva, bcierrecos, bestatus, sufijo, cantidad_u) " &
+                "VALUES ('O' || @p0, 'MP001', 2, 2, '1', @p2, 0, 0, @p3, 0, @p0, @p1, '', '1', 'OP', 'MATERIA PRIMA UNO', 'P9569', 0, 0, 0, 2, 2)", o(0), o(1), o(3), o(4))
+            Sql("INSERT INTO seguimiento (cfolio, estado, serie, tipodoc) VALUES (@p0, 9563, '', 'OP')", o(0))
+            idents.Add(CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=@p0 AND padre='0'", o(0))(0)(0)))
+        Next
+        Return idents.ToArray()
+    End Function
+
+    Private Shared Sub BorraOrdenes()
+        Sql("DELETE FROM tblmarbetes WHERE id_docto IN (SELECT ident FROM planea_produccion WHERE orden IN (9564, 9565))")
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9564, 9565)")
+        Sql("DELETE FROM transacciomovi WHERE idmovi IN (9564, 9565)")
+        Sql("DELETE FROM transacciodocto WHERE iddocto IN (9564, 9565)")
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (9564, 9565)")
+        Sql("DELETE FROM tblconceptostk WHERE ident = 9563")
+        Sql("DELETE FROM maquinas WHERE clave = 'MAQ9569'")
+        Sql("DELETE FROM procesos WHERE id_pross = 9569")
+    End Sub
+
+    ' Los libros que el sustituto de Excel dejó en la carpeta temporal (Visible = True) desde el inicio.
+    Private Shared Function LibrosDesde(inicio As Date) As List(Of ClosedXML.Excel.XLWorkbook)
+        Return IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) IO.File.GetLastWriteTime(f) >= inicio).
+            Select(Function(f) New ClosedXML.Excel.XLWorkbook(f)).ToList()
+    End Function
+
+    Private Shared Function Celdas(libro As ClosedXML.Excel.XLWorkbook) As List(Of String)
+        Return libro.Worksheets.SelectMany(Function(h) h.CellsUsed()).Select(Function(c) c.GetString().Trim).ToList()
+    End Function
+
+    ' Trabajo: Reporte de estatus (FrmRpEst02) por rango de folios, la segunda orden con folio de
+    ' letras: las dos salen (antes la consulta unía orden y folio y lo comparaba con un número), la
+    ' fecha va como fecha y el libro escrito no avisa error (ExportarGridAExcel da 0 al exportar).
+    <Fact>
+    Public Sub EstatusPorRangoDeFoliosListaLasDosOrdenesSinAvisar()
+        AbreEmpresaDemo()
+        SiembraOrdenes()
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRpEst02
+                Llama(frm, "FrmRpEst02_Load", frm, EventArgs.Empty)
+                frm.rdbFolio.Checked = True
+                frm.txtOrdInicio.Text = "9564->OP"
+                frm.txtOrdFin.Text = "9565-P01-000000001->OP"
+                Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                Assert.Empty(avisos)
+                Dim filas = CType(Campo(frm, "dgvReporte"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.Equal({"9564->OP", "9565-P01-000000001->OP"}, filas.Select(Function(r) CStr(r.Cells(0).Value)))
+                Assert.Equal(New Date(2030, 3, 5), filas(0).Cells(1).Value)
+            End Using
+                        End Sub)
+        Finally
+            BorraOrdenes()
+        End Try
+    End Sub
+
+    ' Trabajo: Marbetes por orden (FrmRptIng21), selección libre de las dos órdenes de PT001 con 10 y
+    ' 6 marbetes: el consolidado da un solo renglón de PT001 con 16 a producir y 16 marbetes.
+    <Fact>
+    Public Sub MarbetesDeDosOrdenesDelMismoProductoSeConsolidan()
+        AbreEmpresaDemo()
+        Dim idents As Integer() = SiembraOrdenes()
+        Sql("INSERT INTO tblmarbetes (id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, 1, 1, 10, 10, 'A')", idents(0))
+        Sql("INSERT INTO tblmarbetes (id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, 1, 1, 6, 6, 'B')", idents(1))
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptIng21
+                frm.Show()
+                Dim destino As DataGridView = CType(Campo(frm, "dgvDestino"), DataGridView)
+                For Each ident As Integer In idents
+                    destino.Rows.Add(ident.ToString, ident)
+                Next
+                CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True
+                Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                frm.Hide()
+                Assert.Empty(avisos)
+                Dim consolidado = CType(Campo(frm, "dgvConsolidado"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.Equal("PT001", CStr(consolidado.Single().Cells(0).Value).Trim)
+                Assert.Equal(16D, CDec(consolidado(0).Cells(2).Value))
+                Assert.Equal(16D, CDec(consolidado(0).Cells(3).Value))
+            End Using
+        Finally
+            BorraOrdenes()
+        End Try
+    End Sub
+
+    ' Trabajo: Explosión masiva (FrmRptPnl01) por rango de folios de las dos órdenes: el libro lleva
+    ' los encabezados de Consumido y Saldo sobre sus valores (20 − 5 = 15, 12 − 2 = 10).
+    <Fact>
+    Public Sub ExplosionMasivaPorFoliosEncabezaConsumidoYSaldo()
+        AbreEmpresaDemo()
+        SiembraOrdenes()
+        Dim avisos As New List(Of String)
+        Dim inicio As Date = Now.AddSeconds(-1)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptPnl01
+                frm.Show()
+                Dim folio As RadioButton = CType(Campo(frm, "rdbFolio"), RadioButton)
+                folio.Checked = True
+                Llama(frm, "rdbFolio_Click", folio, EventArgs.Empty)
+                Dim ini As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), fin As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
+                ini.SelectedIndex = ini.FindStringExact("9564->OP")
+                fin.SelectedIndex = fin.FindStringExact("9565-P01-000000001->OP")
+                Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                frm.Hide()
+                Assert.Empty(avisos)
+            End Using
+            Dim hoja = LibrosDesde(inicio).Select(Function(l) l.Worksheets.First()).Single(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = "9565-P01-000000001->OP"))
+            Dim encabezado = hoja.RowsUsed().First(Function(r) r.Cell(7).GetString() = "Consumido")
+            Assert.Equal("Saldo", encabezado.Cell(8).GetString())
+            Assert.Equal({15.0, 10.0}, hoja.RowsUsed().Where(Function(r) r.Cell(2).GetString() = "MP001").Select(Function(r) r.Cell(8).GetDouble()))
+        Finally
+            BorraOrdenes()
+        End Try
+    End Sub
+
+    ' Trabajo: Órdenes para seguimiento (FrmRptIng24) por rango de folios: Aceptar (antes "Conversion
+    ' from string OP to Boolean") da una hoja por orden en el libro y su PDF.
+    <Fact>
+    Public Sub SeguimientoPorRangoDeFoliosDaUnaHojaPorOrden()
+        AbreEmpresaDemo()
+        SiembraOrdenes()
+        Dim avisos As New List(Of String)
+        Try
+            LibroDelReporte("rpt9564", "OrdenSeguimiento*",
+                Sub()
+                    Using t As Timer = CierraAvisos(avisos), frm As New FrmRptIng24
+                        frm.Show()
+                        CType(Campo(frm, "rdbFolio"), RadioButton).Checked = True
+                        Dim ini As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), fin As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
+                        ini.SelectedIndex = ini.FindStringExact("9564")
+                        fin.SelectedIndex = fin.FindStringExact("9565")
+                        Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                        frm.Hide()
+                    End Using
+                    Assert.Empty(avisos)
+                End Sub,
+                Sub(libro)
+                    Assert.Contains("9564->OP", libro.Worksheets.Select(Function(h) h.Name))
+                    Assert.Contains("9565-P01-000000001->OP", libro.Worksheets.Select(Function(h) h.Name))
+                End Sub)
+        Finally
+            BorraOrdenes()
+        End Try
+    End Sub
+
+    ' Trabajo: Cierre de órdenes por recosteo (frmRptCopper), plantilla 1-OP CINTAS de las dos
+    ' órdenes: la plantilla se abre, la primera orden llena su hoja y la otra una hoja nueva, con
+    ' las cantidades 10 y 6.
+    <Fact>
+    Public Sub CierrePorRecosteoLlenaLaPlantillaPorOrden()
+        AbreEmpresaDemo()
+        Dim idents As Integer() = SiembraOrdenes()
+        Dim avisos As New List(Of String)
+        Dim inicio As Date = Now.AddSeconds(-1)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New frmRptCopper
+                frm.Show()
+                Espera(Function() frm.cmbOpInicio.Items.Count > 0 AndAlso frm.cmbProdIni.Items.Count > 0)
+                frm.cmbOpInicio.SelectedValue = idents(0)
+                frm.cmbOpFin.SelectedValue = idents(1)
+                frm.cmbProcesoIni.SelectedValue = 9569
+                frm.cmbProcesoFin.SelectedValue = 9569
+                frm.cmbProdIni.SelectedValue = 1
+                frm.cmbProdFin.SelectedValue = 1
+                Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                frm.Hide()
+                Assert.Empty(avisos)
+            End Using
+            Dim libro = LibrosDesde(inicio).Single(Function(l) l.Worksheets.Contains("1-OP CINTAS"))
+            Assert.Equal({10.0, 6.0}, libro.Worksheets.Select(Function(h) h.Cell("F4").GetDouble()).OrderByDescending(Function(n) n))
+            Assert.Equal("Fecha:", libro.Worksheet("1-OP CINTAS").Cell("A3").GetString())
+        Finally
+            BorraOrdenes()
+        End Try
+    End Sub
+    ' Trabajo: Prorrateo por orden (FrmRpCos02) por folio: el libro se escribe y no sale "Error al
+    ' tratar de exportar a MS Excel" (antes tomaba el 0 de ExportarGridAExcel por falla).
+    <Fact>
+    Public Sub ProrrateoPorOrdenExportaSinAvisarError()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblprorrateoop WHERE folio = 9560")
+        Sql("DELETE FROM transacciodocto WHERE iddocto = 9560")
+        Sql("INSERT INTO transacciodocto (iddocto, concep, folio, fecha, sistemorig) VALUES (9560, 'CT', 9560, '15/01/2030', 'LORLEREL')")
+        Sql("INSERT INTO transacciomovi (idmovi, iddocto, consec, unidades, codprod, idprod) VALUES (9560, 9560, 1, 1, 'PT001', 1)")
+        Sql("INSERT INTO tblprorrateoop (folio, ordprod, codigo, descrip, cantidad, costoant, costonue, tipo, usuario, hora) VALUES (9560, '9560', 'PT001', 'PRODUCTO TERMINADO UNO', 10, 5, 5.5, 'P', 'SUPERVISOR', '10:00')")
+        Dim avisos As New List(Of String)
+        Dim inicio As Date = Now.AddSeconds(-1)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRpCos02
+                frm.Show()
+                frm.rdbFolio.Checked = True
+                frm.txtProdIni.Text = "9560"
+                frm.txtProdFin.Text = "9560"
+                frm.tsbAceptarMovEnl.PerformClick()
+                frm.Hide()
+            End Using
+            Assert.Empty(avisos)
+            Assert.Contains("PRODUCTO TERMINADO UNO", LibrosDesde(inicio).SelectMany(Function(l) Celdas(l)))
+        Finally
+            Sql("DELETE FROM tblprorrateoop WHERE folio = 9560")
+            Sql("DELETE FROM transacciomovi WHERE idmovi = 9560")
+            Sql("DELETE FROM transacciodocto WHERE iddocto = 9560")
+        End Try
+    End Sub
+
+    ' Trabajo: Nómina por operario (FrmRptDsj01) al primer Aceptar con el rango de operarios que trae
+    ' al abrir (antes incidencia empezaba en 65539 y se negaba): el libro sale (antes quedaba en un
+    ' Excel oculto) con 10 piezas a 2.5 = 25.
+    <Fact>
+    Public Sub NominaPorOperarioSaleEnElLibroAlPrimerAceptar()
+        AbreEmpresaDemo()
+        Dim idents As Integer() = SiembraOrdenes()
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper) VALUES (9566, '9566', 'OPERARIO 9566')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act) VALUES (9567, 'ACT9567', 'CORTAR', 2.5, 3, 1)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, proceso) VALUES (9568, 'M9568', 'MOLDE 9568', 'P9569')")
+        Sql("INSERT INTO tblasignacion (idasig, idmolde, idactivida, secuencia, costo, idprodu01) VALUES (9568, 9568, 9567, 1, 2.5, 1)")
+        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon) VALUES (9566, @p0, 1, 9567, 10, 1)", idents(0))
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, cupones, fecha, fechatra, horacap) VALUES (9566, 9566, 9566, 9566, @p0, @p0, '10:00')", New Date(2030, 3, 5))
+        Dim avisos As New List(Of String)
+        Dim inicio As Date = Now.AddSeconds(-1)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj01
+                frm.Show()
+                CType(Campo(frm, "chkOperario"), CheckBox).Checked = True
+                CType(Campo(frm, "txtOperarioIniId"), TextBox).Text = "9566"
+                CType(Campo(frm, "txtOperarioFinId"), TextBox).Text = "9566"
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                frm.Hide()
+            End Using
+            Assert.Empty(avisos)
+            Dim hoja = LibrosDesde(inicio).Select(Function(l) l.Worksheets.First()).Single(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = "OPERARIO 9566"))
+            Dim fila = hoja.RowsUsed().Single(Function(r) r.Cell(5).GetString() = "OPERARIO 9566")
+            Assert.Equal(10.0, fila.Cell(7).GetDouble())
+            Assert.Equal(25.0, fila.Cell(9).GetDouble())
+        Finally
+            Sql("DELETE FROM tblcapturaoper WHERE ident = 9566")
+            Sql("DELETE FROM tblcupones WHERE id = 9566")
+            Sql("DELETE FROM tblasignacion WHERE idasig = 9568")
+            Sql("DELETE FROM moldes WHERE id_molde = 9568")
+            Sql("DELETE FROM tblactividades WHERE idactivid = 9567")
+            Sql("DELETE FROM tbloperarios WHERE idoperario = 9566")
+            BorraOrdenes()
+        End Try
+    End Sub
+
+    ' Trabajo: Nómina diaria (FrmRptDsj03): los siete días de la rejilla se rotulan desde la fecha
+    ' elegida (un miércoles da MIERCOLES … MARTES); antes el ciclo iba hasta la columna 36 de 21
+    ' ("Index was out of range").
+    <Fact>
+    Public Sub NominaDiariaRotulaLosSieteDiasDesdeLaFechaElegida()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj03
+            Dim fecha As DateTimePicker = CType(Campo(frm, "dtpFechaI"), DateTimePicker)
+            fecha.Value = New Date(2030, 3, 6)
+            Llama(frm, "ponerEncabezado")
+            Assert.Empty(avisos)
+            Dim rejilla As DataGridView = CType(Campo(frm, "dgvReporte"), DataGridView)
+            Assert.Equal({"MIERCOLES", "JUEVES", "VIERNES", "SABADO", "DOMINGO", "LUNES", "MARTES"}, Enumerable.Range(6, 7).Select(Function(c) rejilla.Columns(c).HeaderText))
+        End Using
     End Sub
 End Class

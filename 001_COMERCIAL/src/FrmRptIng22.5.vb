@@ -491,13 +491,13 @@ Partial Public Class FrmRptIng22
                                     If dtmovimientos(g).Item("fecha_mov") Is DBNull.Value Then
                                         fechavalmov = ""
                                     Else
-                                        fechavalmov = CDate(dtmovimientos(g)("fecha_mov")).ToString("MM/dd/yyyy").Trim
+                                        fechavalmov = CDate(dtmovimientos(g)("fecha_mov")).ToString("dd/MM/yyyy").Trim
                                     End If
 
                                     If dtsubproductot(h).Item("fecha_doc") Is DBNull.Value Then
                                         fechavaldoc = ""
                                     Else
-                                        fechavaldoc = CDate(dtsubproductot(h).Item("fecha_doc")).ToString("MM/dd/yyyy")
+                                        fechavaldoc = CDate(dtsubproductot(h).Item("fecha_doc")).ToString("dd/MM/yyyy")
                                     End If
 
                                     uni = dtmovimientos(g)("unidades").ToString.Trim

@@ -120,7 +120,7 @@ Partial Class FrmRpCos02
         Me.grb01.Controls.Add(Me.lblHasta)
         Me.grb01.Controls.Add(Me.lblDesde)
         Me.grb01.Controls.Add(Me.Panel30)
-        Me.grb01.Location = New System.Drawing.Point(1, -1)
+        Me.grb01.Location = New System.Drawing.Point(1, 40)
         Me.grb01.Name = "grb01"
         Me.grb01.Size = New System.Drawing.Size(984, 76)
         Me.grb01.TabIndex = 56
@@ -130,7 +130,7 @@ Partial Class FrmRpCos02
         '
         Me.btnProdFin.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProdFin.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnProdFin.Location = New System.Drawing.Point(928, 38)
+        Me.btnProdFin.Location = New System.Drawing.Point(510, 38)
         Me.btnProdFin.Name = "btnProdFin"
         Me.btnProdFin.Size = New System.Drawing.Size(40, 31)
         Me.btnProdFin.TabIndex = 67
@@ -144,7 +144,7 @@ Partial Class FrmRpCos02
         Me.txtProdFin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtProdFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtProdFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtProdFin.Location = New System.Drawing.Point(775, 38)
+        Me.txtProdFin.Location = New System.Drawing.Point(355, 38)
         Me.txtProdFin.Name = "txtProdFin"
         Me.txtProdFin.Size = New System.Drawing.Size(152, 25)
         Me.txtProdFin.TabIndex = 60
@@ -155,7 +155,7 @@ Partial Class FrmRpCos02
         Me.txtProdIni.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtProdIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtProdIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtProdIni.Location = New System.Drawing.Point(465, 38)
+        Me.txtProdIni.Location = New System.Drawing.Point(75, 38)
         Me.txtProdIni.Name = "txtProdIni"
         Me.txtProdIni.Size = New System.Drawing.Size(151, 25)
         Me.txtProdIni.TabIndex = 56
@@ -164,7 +164,7 @@ Partial Class FrmRpCos02
         '
         Me.btnProdIni.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProdIni.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnProdIni.Location = New System.Drawing.Point(618, 38)
+        Me.btnProdIni.Location = New System.Drawing.Point(230, 38)
         Me.btnProdIni.Name = "btnProdIni"
         Me.btnProdIni.Size = New System.Drawing.Size(41, 31)
         Me.btnProdIni.TabIndex = 66
@@ -178,7 +178,7 @@ Partial Class FrmRpCos02
         Me.lblHasta.BackColor = System.Drawing.Color.Transparent
         Me.lblHasta.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblHasta.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblHasta.Location = New System.Drawing.Point(719, 41)
+        Me.lblHasta.Location = New System.Drawing.Point(300, 41)
         Me.lblHasta.Name = "lblHasta"
         Me.lblHasta.Size = New System.Drawing.Size(47, 15)
         Me.lblHasta.TabIndex = 65
@@ -190,7 +190,7 @@ Partial Class FrmRpCos02
         Me.lblDesde.BackColor = System.Drawing.Color.Transparent
         Me.lblDesde.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDesde.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblDesde.Location = New System.Drawing.Point(409, 41)
+        Me.lblDesde.Location = New System.Drawing.Point(20, 41)
         Me.lblDesde.Name = "lblDesde"
         Me.lblDesde.Size = New System.Drawing.Size(47, 15)
         Me.lblDesde.TabIndex = 63
@@ -198,14 +198,14 @@ Partial Class FrmRpCos02
         '
         'Panel30
         '
-        Me.Panel30.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel30.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel30.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel30.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel30.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel30.Controls.Add(Me.rdbFolio)
-        Me.Panel30.Location = New System.Drawing.Point(438, 0)
+        Me.Panel30.Location = New System.Drawing.Point(3, 0)
         Me.Panel30.Name = "Panel30"
-        Me.Panel30.Size = New System.Drawing.Size(111, 34)
+        Me.Panel30.Size = New System.Drawing.Size(300, 30)
         Me.Panel30.TabIndex = 0
         '
         'rdbFolio
@@ -215,7 +215,7 @@ Partial Class FrmRpCos02
         Me.rdbFolio.ForeColor = System.Drawing.Color.DarkGoldenrod
         Me.rdbFolio.Location = New System.Drawing.Point(3, 2)
         Me.rdbFolio.Name = "rdbFolio"
-        Me.rdbFolio.Size = New System.Drawing.Size(106, 28)
+        Me.rdbFolio.Size = New System.Drawing.Size(200, 25)
         Me.rdbFolio.TabIndex = 2
         Me.rdbFolio.TabStop = True
         Me.rdbFolio.Text = "Rango de folios"
@@ -228,9 +228,9 @@ Partial Class FrmRpCos02
         Me.grb02.Controls.Add(Me.dtpFechaF)
         Me.grb02.Controls.Add(Me.dtpFechaI)
         Me.grb02.Controls.Add(Me.Panel31)
-        Me.grb02.Location = New System.Drawing.Point(438, 66)
+        Me.grb02.Location = New System.Drawing.Point(1, 120)
         Me.grb02.Name = "grb02"
-        Me.grb02.Size = New System.Drawing.Size(547, 104)
+        Me.grb02.Size = New System.Drawing.Size(984, 70)
         Me.grb02.TabIndex = 61
         Me.grb02.TabStop = False
         '
@@ -240,7 +240,7 @@ Partial Class FrmRpCos02
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(310, 24)
+        Me.Label21.Location = New System.Drawing.Point(300, 38)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(55, 15)
         Me.Label21.TabIndex = 66
@@ -252,7 +252,7 @@ Partial Class FrmRpCos02
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(128, 24)
+        Me.Label20.Location = New System.Drawing.Point(20, 38)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(66, 15)
         Me.Label20.TabIndex = 64
@@ -261,29 +261,29 @@ Partial Class FrmRpCos02
         'dtpFechaF
         '
         Me.dtpFechaF.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaF.Location = New System.Drawing.Point(384, 21)
+        Me.dtpFechaF.Location = New System.Drawing.Point(370, 35)
         Me.dtpFechaF.Name = "dtpFechaF"
-        Me.dtpFechaF.Size = New System.Drawing.Size(103, 23)
+        Me.dtpFechaF.Size = New System.Drawing.Size(120, 23)
         Me.dtpFechaF.TabIndex = 4
         '
         'dtpFechaI
         '
         Me.dtpFechaI.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaI.Location = New System.Drawing.Point(202, 21)
+        Me.dtpFechaI.Location = New System.Drawing.Point(100, 35)
         Me.dtpFechaI.Name = "dtpFechaI"
-        Me.dtpFechaI.Size = New System.Drawing.Size(103, 23)
+        Me.dtpFechaI.Size = New System.Drawing.Size(120, 23)
         Me.dtpFechaI.TabIndex = 3
         '
         'Panel31
         '
-        Me.Panel31.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel31.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel31.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel31.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel31.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel31.Controls.Add(Me.rdbFecha)
-        Me.Panel31.Location = New System.Drawing.Point(110, 0)
+        Me.Panel31.Location = New System.Drawing.Point(3, 0)
         Me.Panel31.Name = "Panel31"
-        Me.Panel31.Size = New System.Drawing.Size(191, 29)
+        Me.Panel31.Size = New System.Drawing.Size(300, 29)
         Me.Panel31.TabIndex = 62
         '
         'rdbFecha
@@ -291,9 +291,9 @@ Partial Class FrmRpCos02
         Me.rdbFecha.BackColor = System.Drawing.Color.Transparent
         Me.rdbFecha.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFecha.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFecha.Location = New System.Drawing.Point(10, 2)
+        Me.rdbFecha.Location = New System.Drawing.Point(3, 2)
         Me.rdbFecha.Name = "rdbFecha"
-        Me.rdbFecha.Size = New System.Drawing.Size(178, 25)
+        Me.rdbFecha.Size = New System.Drawing.Size(200, 25)
         Me.rdbFecha.TabIndex = 3
         Me.rdbFecha.TabStop = True
         Me.rdbFecha.Text = "Rango por Fecha"
@@ -309,9 +309,9 @@ Partial Class FrmRpCos02
         Me.GroupBox1.Controls.Add(Me.btnAgregaUno)
         Me.GroupBox1.Controls.Add(Me.Panel2)
         Me.GroupBox1.Controls.Add(Me.dgv1)
-        Me.GroupBox1.Location = New System.Drawing.Point(438, 176)
+        Me.GroupBox1.Location = New System.Drawing.Point(1, 195)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(547, 520)
+        Me.GroupBox1.Size = New System.Drawing.Size(984, 500)
         Me.GroupBox1.TabIndex = 158
         Me.GroupBox1.TabStop = False
         '
@@ -342,7 +342,7 @@ Partial Class FrmRpCos02
         DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDestino.DefaultCellStyle = DataGridViewCellStyle8
-        Me.dgvDestino.Location = New System.Drawing.Point(336, 22)
+        Me.dgvDestino.Location = New System.Drawing.Point(515, 35)
         Me.dgvDestino.Name = "dgvDestino"
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Control
@@ -354,7 +354,7 @@ Partial Class FrmRpCos02
         Me.dgvDestino.RowHeadersDefaultCellStyle = DataGridViewCellStyle9
         Me.dgvDestino.RowHeadersVisible = False
         Me.dgvDestino.RowHeadersWidth = 135
-        Me.dgvDestino.Size = New System.Drawing.Size(199, 474)
+        Me.dgvDestino.Size = New System.Drawing.Size(460, 455)
         Me.dgvDestino.TabIndex = 95
         '
         'DataGridViewTextBoxColumn12
@@ -404,7 +404,7 @@ Partial Class FrmRpCos02
         DataGridViewCellStyle12.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvFuente.DefaultCellStyle = DataGridViewCellStyle12
-        Me.dgvFuente.Location = New System.Drawing.Point(10, 13)
+        Me.dgvFuente.Location = New System.Drawing.Point(10, 35)
         Me.dgvFuente.Name = "dgvFuente"
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle13.BackColor = System.Drawing.SystemColors.Control
@@ -416,7 +416,7 @@ Partial Class FrmRpCos02
         Me.dgvFuente.RowHeadersDefaultCellStyle = DataGridViewCellStyle13
         Me.dgvFuente.RowHeadersVisible = False
         Me.dgvFuente.RowHeadersWidth = 135
-        Me.dgvFuente.Size = New System.Drawing.Size(316, 483)
+        Me.dgvFuente.Size = New System.Drawing.Size(420, 455)
         Me.dgvFuente.TabIndex = 94
         '
         'DataGridViewTextBoxColumn10
@@ -443,7 +443,7 @@ Partial Class FrmRpCos02
         'btnRegresaTodo
         '
         Me.btnRegresaTodo.Image = CType(resources.GetObject("btnRegresaTodo.Image"), System.Drawing.Image)
-        Me.btnRegresaTodo.Location = New System.Drawing.Point(6, 347)
+        Me.btnRegresaTodo.Location = New System.Drawing.Point(440, 235)
         Me.btnRegresaTodo.Name = "btnRegresaTodo"
         Me.btnRegresaTodo.Size = New System.Drawing.Size(66, 37)
         Me.btnRegresaTodo.TabIndex = 93
@@ -452,7 +452,7 @@ Partial Class FrmRpCos02
         'btnRegresaUno
         '
         Me.btnRegresaUno.Image = CType(resources.GetObject("btnRegresaUno.Image"), System.Drawing.Image)
-        Me.btnRegresaUno.Location = New System.Drawing.Point(6, 303)
+        Me.btnRegresaUno.Location = New System.Drawing.Point(440, 190)
         Me.btnRegresaUno.Name = "btnRegresaUno"
         Me.btnRegresaUno.Size = New System.Drawing.Size(66, 38)
         Me.btnRegresaUno.TabIndex = 92
@@ -461,7 +461,7 @@ Partial Class FrmRpCos02
         'btnAgregaTodo
         '
         Me.btnAgregaTodo.Image = CType(resources.GetObject("btnAgregaTodo.Image"), System.Drawing.Image)
-        Me.btnAgregaTodo.Location = New System.Drawing.Point(6, 227)
+        Me.btnAgregaTodo.Location = New System.Drawing.Point(440, 145)
         Me.btnAgregaTodo.Name = "btnAgregaTodo"
         Me.btnAgregaTodo.Size = New System.Drawing.Size(66, 37)
         Me.btnAgregaTodo.TabIndex = 91
@@ -470,7 +470,7 @@ Partial Class FrmRpCos02
         'btnAgregaUno
         '
         Me.btnAgregaUno.Image = CType(resources.GetObject("btnAgregaUno.Image"), System.Drawing.Image)
-        Me.btnAgregaUno.Location = New System.Drawing.Point(6, 181)
+        Me.btnAgregaUno.Location = New System.Drawing.Point(440, 100)
         Me.btnAgregaUno.Name = "btnAgregaUno"
         Me.btnAgregaUno.Size = New System.Drawing.Size(66, 37)
         Me.btnAgregaUno.TabIndex = 90
@@ -478,14 +478,14 @@ Partial Class FrmRpCos02
         '
         'Panel2
         '
-        Me.Panel2.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel2.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel2.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel2.Controls.Add(Me.rdbLibre)
-        Me.Panel2.Location = New System.Drawing.Point(39, 0)
+        Me.Panel2.Location = New System.Drawing.Point(3, 0)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(196, 35)
+        Me.Panel2.Size = New System.Drawing.Size(300, 30)
         Me.Panel2.TabIndex = 1
         '
         'rdbLibre
@@ -493,9 +493,9 @@ Partial Class FrmRpCos02
         Me.rdbLibre.BackColor = System.Drawing.Color.Transparent
         Me.rdbLibre.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbLibre.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbLibre.Location = New System.Drawing.Point(48, 2)
+        Me.rdbLibre.Location = New System.Drawing.Point(3, 2)
         Me.rdbLibre.Name = "rdbLibre"
-        Me.rdbLibre.Size = New System.Drawing.Size(143, 27)
+        Me.rdbLibre.Size = New System.Drawing.Size(200, 25)
         Me.rdbLibre.TabIndex = 3
         Me.rdbLibre.TabStop = True
         Me.rdbLibre.Text = "Selección libre"
@@ -519,7 +519,7 @@ Partial Class FrmRpCos02
         Me.Panel13.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel13.Controls.Add(Me.lblTitulo)
         Me.Panel13.Controls.Add(Me.ToolStrip6)
-        Me.Panel13.Location = New System.Drawing.Point(0, 162)
+        Me.Panel13.Location = New System.Drawing.Point(0, 0)
         Me.Panel13.Name = "Panel13"
         Me.Panel13.Size = New System.Drawing.Size(982, 35)
         Me.Panel13.TabIndex = 0
@@ -529,9 +529,9 @@ Partial Class FrmRpCos02
         Me.lblTitulo.BackColor = System.Drawing.Color.Transparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.lblTitulo.Location = New System.Drawing.Point(107, 3)
+        Me.lblTitulo.Location = New System.Drawing.Point(310, 3)
         Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(767, 29)
+        Me.lblTitulo.Size = New System.Drawing.Size(600, 29)
         Me.lblTitulo.TabIndex = 1
         Me.lblTitulo.Text = "Materia prima en proceso"
         Me.lblTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -546,7 +546,7 @@ Partial Class FrmRpCos02
         Me.ToolStrip6.Name = "ToolStrip6"
         Me.ToolStrip6.Padding = New System.Windows.Forms.Padding(0, 0, 2, 0)
         Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
-        Me.ToolStrip6.Size = New System.Drawing.Size(977, 27)
+        Me.ToolStrip6.Size = New System.Drawing.Size(300, 27)
         Me.ToolStrip6.TabIndex = 114
         Me.ToolStrip6.Text = "ToolStrip6"
         '

@@ -101,9 +101,9 @@ Partial Class FrmRpDsj07
         Me.Panel13.Controls.Add(Me.Label3)
         Me.Panel13.Controls.Add(Me.ToolStrip6)
         Me.Panel13.Controls.Add(Me.lblTitulo)
-        Me.Panel13.Location = New System.Drawing.Point(-3, -3)
+        Me.Panel13.Location = New System.Drawing.Point(0, 0)
         Me.Panel13.Name = "Panel13"
-        Me.Panel13.Size = New System.Drawing.Size(820, 50)
+        Me.Panel13.Size = New System.Drawing.Size(815, 50)
         Me.Panel13.TabIndex = 2
         '
         'ToolStrip6
@@ -111,10 +111,10 @@ Partial Class FrmRpDsj07
         Me.ToolStrip6.BackColor = System.Drawing.Color.Transparent
         Me.ToolStrip6.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.ToolStrip6.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAceptarMovEnl, Me.tsbCancelarMovEnl, Me.ToolStripSeparator2})
-        Me.ToolStrip6.Location = New System.Drawing.Point(-3, -3)
+        Me.ToolStrip6.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip6.Name = "ToolStrip6"
         Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
-        Me.ToolStrip6.Size = New System.Drawing.Size(826, 25)
+        Me.ToolStrip6.Size = New System.Drawing.Size(300, 25)
         Me.ToolStrip6.TabIndex = 0
         Me.ToolStrip6.Text = "ToolStrip6"
         '
@@ -151,7 +151,7 @@ Partial Class FrmRpDsj07
         Me.lblTitulo.BackColor = System.Drawing.Color.Transparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.lblTitulo.Location = New System.Drawing.Point(116, 3)
+        Me.lblTitulo.Location = New System.Drawing.Point(320, 3)
         Me.lblTitulo.Name = "lblTitulo"
         Me.lblTitulo.Size = New System.Drawing.Size(440, 22)
         Me.lblTitulo.TabIndex = 29
@@ -163,7 +163,7 @@ Partial Class FrmRpDsj07
         Me.cmbSemanas.DisplayMember = "semana"
         Me.cmbSemanas.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbSemanas.FormattingEnabled = True
-        Me.cmbSemanas.Location = New System.Drawing.Point(365, 36)
+        Me.cmbSemanas.Location = New System.Drawing.Point(100, 45)
         Me.cmbSemanas.Name = "cmbSemanas"
         Me.cmbSemanas.Size = New System.Drawing.Size(266, 21)
         Me.cmbSemanas.TabIndex = 40
@@ -221,9 +221,9 @@ Partial Class FrmRpDsj07
         Me.grb00.Controls.Add(Me.cmbSemanas)
         Me.grb00.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.grb00.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.grb00.Location = New System.Drawing.Point(7, 66)
+        Me.grb00.Location = New System.Drawing.Point(7, 50)
         Me.grb00.Name = "grb00"
-        Me.grb00.Size = New System.Drawing.Size(813, 693)
+        Me.grb00.Size = New System.Drawing.Size(805, 570)
         Me.grb00.TabIndex = 5
         Me.grb00.TabStop = False
         '
@@ -233,18 +233,18 @@ Partial Class FrmRpDsj07
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(115, 38)
+        Me.Label20.Location = New System.Drawing.Point(100, 72)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(146, 20)
+        Me.Label20.Size = New System.Drawing.Size(60, 20)
         Me.Label20.TabIndex = 41
         Me.Label20.Text = "Inicio"
         '
         'rdbFecha
         '
         Me.rdbFecha.AutoSize = True
-        Me.rdbFecha.Location = New System.Drawing.Point(32, 36)
+        Me.rdbFecha.Location = New System.Drawing.Point(15, 70)
         Me.rdbFecha.Name = "rdbFecha"
-        Me.rdbFecha.Size = New System.Drawing.Size(61, 17)
+        Me.rdbFecha.Size = New System.Drawing.Size(77, 17)
         Me.rdbFecha.TabIndex = 38
         Me.rdbFecha.TabStop = True
         Me.rdbFecha.Text = "Fecha"
@@ -254,7 +254,7 @@ Partial Class FrmRpDsj07
         '
         Me.rdbSsemana.AutoSize = True
         Me.rdbSsemana.Checked = True
-        Me.rdbSsemana.Location = New System.Drawing.Point(32, 21)
+        Me.rdbSsemana.Location = New System.Drawing.Point(15, 45)
         Me.rdbSsemana.Name = "rdbSsemana"
         Me.rdbSsemana.Size = New System.Drawing.Size(77, 17)
         Me.rdbSsemana.TabIndex = 37
@@ -266,9 +266,9 @@ Partial Class FrmRpDsj07
         '
         Me.Button3.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.Button3.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button3.Location = New System.Drawing.Point(637, 527)
+        Me.Button3.Location = New System.Drawing.Point(610, 525)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(137, 29)
+        Me.Button3.Size = New System.Drawing.Size(60, 27)
         Me.Button3.TabIndex = 112
         Me.Button3.Text = "F3"
         Me.Button3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -277,9 +277,9 @@ Partial Class FrmRpDsj07
         'Panel11
         '
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(223, 486)
+        Me.Panel11.Location = New System.Drawing.Point(220, 553)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(578, 71)
+        Me.Panel11.Size = New System.Drawing.Size(380, 1)
         Me.Panel11.TabIndex = 8
         '
         'txtNomActF
@@ -288,17 +288,17 @@ Partial Class FrmRpDsj07
         Me.txtNomActF.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomActF.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtNomActF.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNomActF.Location = New System.Drawing.Point(225, 528)
+        Me.txtNomActF.Location = New System.Drawing.Point(220, 525)
         Me.txtNomActF.Name = "txtNomActF"
-        Me.txtNomActF.Size = New System.Drawing.Size(407, 27)
+        Me.txtNomActF.Size = New System.Drawing.Size(380, 27)
         Me.txtNomActF.TabIndex = 26
         '
         'Panel12
         '
         Me.Panel12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel12.Location = New System.Drawing.Point(7, 461)
+        Me.Panel12.Location = New System.Drawing.Point(10, 553)
         Me.Panel12.Name = "Panel12"
-        Me.Panel12.Size = New System.Drawing.Size(798, 27)
+        Me.Panel12.Size = New System.Drawing.Size(200, 1)
         Me.Panel12.TabIndex = 29
         '
         'Label9
@@ -306,9 +306,9 @@ Partial Class FrmRpDsj07
         Me.Label9.BackColor = System.Drawing.Color.Transparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label9.Location = New System.Drawing.Point(11, 463)
+        Me.Label9.Location = New System.Drawing.Point(10, 502)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(203, 19)
+        Me.Label9.Size = New System.Drawing.Size(207, 21)
         Me.Label9.TabIndex = 31
         Me.Label9.Text = "Código Actividad Fin"
         '
@@ -318,18 +318,18 @@ Partial Class FrmRpDsj07
         Me.txtCodActF.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodActF.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodActF.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodActF.Location = New System.Drawing.Point(11, 486)
+        Me.txtCodActF.Location = New System.Drawing.Point(10, 525)
         Me.txtCodActF.Name = "txtCodActF"
-        Me.txtCodActF.Size = New System.Drawing.Size(204, 27)
+        Me.txtCodActF.Size = New System.Drawing.Size(200, 27)
         Me.txtCodActF.TabIndex = 25
         '
         'Button4
         '
         Me.Button4.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.Button4.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button4.Location = New System.Drawing.Point(671, 424)
+        Me.Button4.Location = New System.Drawing.Point(610, 468)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(113, 27)
+        Me.Button4.Size = New System.Drawing.Size(60, 27)
         Me.Button4.TabIndex = 111
         Me.Button4.Text = "F3"
         Me.Button4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -338,9 +338,9 @@ Partial Class FrmRpDsj07
         'Panel14
         '
         Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel14.Location = New System.Drawing.Point(223, 391)
+        Me.Panel14.Location = New System.Drawing.Point(220, 496)
         Me.Panel14.Name = "Panel14"
-        Me.Panel14.Size = New System.Drawing.Size(578, 30)
+        Me.Panel14.Size = New System.Drawing.Size(380, 1)
         Me.Panel14.TabIndex = 3
         '
         'txtNomActI
@@ -349,17 +349,17 @@ Partial Class FrmRpDsj07
         Me.txtNomActI.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomActI.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtNomActI.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNomActI.Location = New System.Drawing.Point(226, 392)
+        Me.txtNomActI.Location = New System.Drawing.Point(220, 468)
         Me.txtNomActI.Name = "txtNomActI"
-        Me.txtNomActI.Size = New System.Drawing.Size(569, 27)
+        Me.txtNomActI.Size = New System.Drawing.Size(380, 27)
         Me.txtNomActI.TabIndex = 23
         '
         'Panel15
         '
         Me.Panel15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel15.Location = New System.Drawing.Point(7, 364)
+        Me.Panel15.Location = New System.Drawing.Point(10, 496)
         Me.Panel15.Name = "Panel15"
-        Me.Panel15.Size = New System.Drawing.Size(798, 27)
+        Me.Panel15.Size = New System.Drawing.Size(200, 1)
         Me.Panel15.TabIndex = 27
         '
         'Label10
@@ -367,9 +367,9 @@ Partial Class FrmRpDsj07
         Me.Label10.BackColor = System.Drawing.Color.Transparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label10.Location = New System.Drawing.Point(11, 366)
+        Me.Label10.Location = New System.Drawing.Point(10, 445)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(207, 19)
+        Me.Label10.Size = New System.Drawing.Size(207, 21)
         Me.Label10.TabIndex = 19
         Me.Label10.Text = "Código Actividad Inicio"
         '
@@ -380,21 +380,21 @@ Partial Class FrmRpDsj07
         Me.txtCodActI.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodActI.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodActI.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodActI.Location = New System.Drawing.Point(9, 392)
+        Me.txtCodActI.Location = New System.Drawing.Point(10, 468)
         Me.txtCodActI.Name = "txtCodActI"
-        Me.txtCodActI.Size = New System.Drawing.Size(202, 27)
+        Me.txtCodActI.Size = New System.Drawing.Size(200, 27)
         Me.txtCodActI.TabIndex = 17
         '
         'Panel16
         '
-        Me.Panel16.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Panel16.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel16.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel16.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel16.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel16.Controls.Add(Me.Label11)
-        Me.Panel16.Location = New System.Drawing.Point(7, 336)
+        Me.Panel16.Location = New System.Drawing.Point(5, 410)
         Me.Panel16.Name = "Panel16"
-        Me.Panel16.Size = New System.Drawing.Size(797, 26)
+        Me.Panel16.Size = New System.Drawing.Size(795, 26)
         Me.Panel16.TabIndex = 104
         '
         'Label11
@@ -413,9 +413,9 @@ Partial Class FrmRpDsj07
         '
         Me.Button1.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button1.Location = New System.Drawing.Point(636, 267)
+        Me.Button1.Location = New System.Drawing.Point(610, 370)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(148, 30)
+        Me.Button1.Size = New System.Drawing.Size(60, 27)
         Me.Button1.TabIndex = 114
         Me.Button1.Text = "F3"
         Me.Button1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -424,9 +424,9 @@ Partial Class FrmRpDsj07
         'Panel7
         '
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(218, 222)
+        Me.Panel7.Location = New System.Drawing.Point(220, 398)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(567, 45)
+        Me.Panel7.Size = New System.Drawing.Size(380, 1)
         Me.Panel7.TabIndex = 43
         '
         'txtNomProF
@@ -435,17 +435,17 @@ Partial Class FrmRpDsj07
         Me.txtNomProF.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomProF.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtNomProF.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNomProF.Location = New System.Drawing.Point(222, 233)
+        Me.txtNomProF.Location = New System.Drawing.Point(220, 370)
         Me.txtNomProF.Name = "txtNomProF"
-        Me.txtNomProF.Size = New System.Drawing.Size(560, 27)
+        Me.txtNomProF.Size = New System.Drawing.Size(380, 27)
         Me.txtNomProF.TabIndex = 36
         '
         'Panel8
         '
         Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel8.Location = New System.Drawing.Point(9, 197)
+        Me.Panel8.Location = New System.Drawing.Point(10, 398)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(777, 26)
+        Me.Panel8.Size = New System.Drawing.Size(200, 1)
         Me.Panel8.TabIndex = 46
         '
         'Label7
@@ -453,9 +453,9 @@ Partial Class FrmRpDsj07
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(14, 199)
+        Me.Label7.Location = New System.Drawing.Point(10, 347)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(201, 17)
+        Me.Label7.Size = New System.Drawing.Size(205, 21)
         Me.Label7.TabIndex = 21
         Me.Label7.Text = "Código Proceso Fin"
         '
@@ -465,18 +465,18 @@ Partial Class FrmRpDsj07
         Me.txtCodProF.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodProF.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodProF.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodProF.Location = New System.Drawing.Point(13, 221)
+        Me.txtCodProF.Location = New System.Drawing.Point(10, 370)
         Me.txtCodProF.Name = "txtCodProF"
-        Me.txtCodProF.Size = New System.Drawing.Size(210, 27)
+        Me.txtCodProF.Size = New System.Drawing.Size(200, 27)
         Me.txtCodProF.TabIndex = 35
         '
         'Button2
         '
         Me.Button2.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button2.Location = New System.Drawing.Point(767, 195)
+        Me.Button2.Location = New System.Drawing.Point(610, 313)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(18, 30)
+        Me.Button2.Size = New System.Drawing.Size(60, 27)
         Me.Button2.TabIndex = 113
         Me.Button2.Text = "F3"
         Me.Button2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -485,9 +485,9 @@ Partial Class FrmRpDsj07
         'Panel9
         '
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel9.Location = New System.Drawing.Point(219, 196)
+        Me.Panel9.Location = New System.Drawing.Point(220, 341)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(549, 26)
+        Me.Panel9.Size = New System.Drawing.Size(380, 1)
         Me.Panel9.TabIndex = 40
         '
         'txtNomProI
@@ -496,17 +496,17 @@ Partial Class FrmRpDsj07
         Me.txtNomProI.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomProI.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtNomProI.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNomProI.Location = New System.Drawing.Point(221, 177)
+        Me.txtNomProI.Location = New System.Drawing.Point(220, 313)
         Me.txtNomProI.Name = "txtNomProI"
-        Me.txtNomProI.Size = New System.Drawing.Size(563, 27)
+        Me.txtNomProI.Size = New System.Drawing.Size(380, 27)
         Me.txtNomProI.TabIndex = 33
         '
         'Panel10
         '
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel10.Location = New System.Drawing.Point(9, 152)
+        Me.Panel10.Location = New System.Drawing.Point(10, 341)
         Me.Panel10.Name = "Panel10"
-        Me.Panel10.Size = New System.Drawing.Size(778, 45)
+        Me.Panel10.Size = New System.Drawing.Size(200, 1)
         Me.Panel10.TabIndex = 44
         '
         'Label8
@@ -514,9 +514,9 @@ Partial Class FrmRpDsj07
         Me.Label8.BackColor = System.Drawing.Color.Transparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label8.Location = New System.Drawing.Point(13, 154)
+        Me.Label8.Location = New System.Drawing.Point(10, 290)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(199, 17)
+        Me.Label8.Size = New System.Drawing.Size(205, 21)
         Me.Label8.TabIndex = 18
         Me.Label8.Text = "Código Proceso Inicio"
         '
@@ -527,21 +527,21 @@ Partial Class FrmRpDsj07
         Me.txtCodProI.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtCodProI.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodProI.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodProI.Location = New System.Drawing.Point(14, 177)
+        Me.txtCodProI.Location = New System.Drawing.Point(10, 313)
         Me.txtCodProI.Name = "txtCodProI"
-        Me.txtCodProI.Size = New System.Drawing.Size(207, 25)
+        Me.txtCodProI.Size = New System.Drawing.Size(200, 27)
         Me.txtCodProI.TabIndex = 31
         '
         'Panel6
         '
-        Me.Panel6.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Panel6.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel6.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel6.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel6.Controls.Add(Me.Label6)
-        Me.Panel6.Location = New System.Drawing.Point(8, 126)
+        Me.Panel6.Location = New System.Drawing.Point(5, 255)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(778, 27)
+        Me.Panel6.Size = New System.Drawing.Size(795, 27)
         Me.Panel6.TabIndex = 107
         '
         'Label6
@@ -558,12 +558,12 @@ Partial Class FrmRpDsj07
         '
         'Panel5
         '
-        Me.Panel5.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.Panel5.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel5.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel5.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel5.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.Panel5.Controls.Add(Me.Label5)
-        Me.Panel5.Location = New System.Drawing.Point(7, 17)
+        Me.Panel5.Location = New System.Drawing.Point(5, 100)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.Size = New System.Drawing.Size(795, 27)
         Me.Panel5.TabIndex = 105
@@ -582,14 +582,14 @@ Partial Class FrmRpDsj07
         '
         'Panel18
         '
-        Me.Panel18.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.Panel18.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Panel18.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel18.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel18.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.Panel18.Controls.Add(Me.Label4)
-        Me.Panel18.Location = New System.Drawing.Point(1, 35)
+        Me.Panel18.Location = New System.Drawing.Point(5, 15)
         Me.Panel18.Name = "Panel18"
-        Me.Panel18.Size = New System.Drawing.Size(353, 25)
+        Me.Panel18.Size = New System.Drawing.Size(795, 25)
         Me.Panel18.TabIndex = 102
         '
         'Label4
@@ -607,9 +607,9 @@ Partial Class FrmRpDsj07
         'chkFirma
         '
         Me.chkFirma.AutoSize = True
-        Me.chkFirma.Location = New System.Drawing.Point(16, 121)
+        Me.chkFirma.Location = New System.Drawing.Point(500, 45)
         Me.chkFirma.Name = "chkFirma"
-        Me.chkFirma.Size = New System.Drawing.Size(116, 17)
+        Me.chkFirma.Size = New System.Drawing.Size(200, 17)
         Me.chkFirma.TabIndex = 28
         Me.chkFirma.Text = "Detalle por semana"
         Me.chkFirma.UseVisualStyleBackColor = True
@@ -618,9 +618,9 @@ Partial Class FrmRpDsj07
         '
         Me.btnConcep1.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnConcep1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnConcep1.Location = New System.Drawing.Point(613, 88)
+        Me.btnConcep1.Location = New System.Drawing.Point(610, 215)
         Me.btnConcep1.Name = "btnConcep1"
-        Me.btnConcep1.Size = New System.Drawing.Size(171, 29)
+        Me.btnConcep1.Size = New System.Drawing.Size(60, 27)
         Me.btnConcep1.TabIndex = 110
         Me.btnConcep1.Text = "F3"
         Me.btnConcep1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -629,9 +629,9 @@ Partial Class FrmRpDsj07
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(224, 88)
+        Me.Panel1.Location = New System.Drawing.Point(220, 243)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(384, 29)
+        Me.Panel1.Size = New System.Drawing.Size(380, 1)
         Me.Panel1.TabIndex = 11
         '
         'txtNomOperFin
@@ -640,17 +640,17 @@ Partial Class FrmRpDsj07
         Me.txtNomOperFin.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomOperFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtNomOperFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNomOperFin.Location = New System.Drawing.Point(233, 91)
+        Me.txtNomOperFin.Location = New System.Drawing.Point(220, 215)
         Me.txtNomOperFin.Name = "txtNomOperFin"
-        Me.txtNomOperFin.Size = New System.Drawing.Size(376, 27)
+        Me.txtNomOperFin.Size = New System.Drawing.Size(380, 27)
         Me.txtNomOperFin.TabIndex = 8
         '
         'Panel2
         '
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Location = New System.Drawing.Point(8, 64)
+        Me.Panel2.Location = New System.Drawing.Point(10, 243)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(777, 25)
+        Me.Panel2.Size = New System.Drawing.Size(200, 1)
         Me.Panel2.TabIndex = 45
         '
         'Label2
@@ -658,9 +658,9 @@ Partial Class FrmRpDsj07
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label2.Location = New System.Drawing.Point(9, 67)
+        Me.Label2.Location = New System.Drawing.Point(10, 192)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(201, 17)
+        Me.Label2.Size = New System.Drawing.Size(205, 21)
         Me.Label2.TabIndex = 4
         Me.Label2.Text = "Código Operario Fin"
         '
@@ -670,7 +670,7 @@ Partial Class FrmRpDsj07
         Me.txtCodOperFin.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodOperFin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodOperFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodOperFin.Location = New System.Drawing.Point(13, 89)
+        Me.txtCodOperFin.Location = New System.Drawing.Point(10, 215)
         Me.txtCodOperFin.Name = "txtCodOperFin"
         Me.txtCodOperFin.Size = New System.Drawing.Size(200, 27)
         Me.txtCodOperFin.TabIndex = 6
@@ -679,9 +679,9 @@ Partial Class FrmRpDsj07
         '
         Me.btnConcep.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnConcep.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnConcep.Location = New System.Drawing.Point(612, 63)
+        Me.btnConcep.Location = New System.Drawing.Point(610, 158)
         Me.btnConcep.Name = "btnConcep"
-        Me.btnConcep.Size = New System.Drawing.Size(172, 26)
+        Me.btnConcep.Size = New System.Drawing.Size(60, 27)
         Me.btnConcep.TabIndex = 109
         Me.btnConcep.Text = "F3"
         Me.btnConcep.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -690,9 +690,9 @@ Partial Class FrmRpDsj07
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(224, 38)
+        Me.Panel4.Location = New System.Drawing.Point(220, 186)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(392, 32)
+        Me.Panel4.Size = New System.Drawing.Size(380, 1)
         Me.Panel4.TabIndex = 9
         '
         'txtNomOperIni
@@ -701,17 +701,17 @@ Partial Class FrmRpDsj07
         Me.txtNomOperIni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtNomOperIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtNomOperIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNomOperIni.Location = New System.Drawing.Point(231, 41)
+        Me.txtNomOperIni.Location = New System.Drawing.Point(220, 158)
         Me.txtNomOperIni.Name = "txtNomOperIni"
-        Me.txtNomOperIni.Size = New System.Drawing.Size(370, 27)
+        Me.txtNomOperIni.Size = New System.Drawing.Size(380, 27)
         Me.txtNomOperIni.TabIndex = 9
         '
         'Panel3
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Location = New System.Drawing.Point(11, 12)
+        Me.Panel3.Location = New System.Drawing.Point(10, 186)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(776, 26)
+        Me.Panel3.Size = New System.Drawing.Size(200, 1)
         Me.Panel3.TabIndex = 42
         '
         'Label1
@@ -719,7 +719,7 @@ Partial Class FrmRpDsj07
         Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label1.Location = New System.Drawing.Point(13, 13)
+        Me.Label1.Location = New System.Drawing.Point(10, 135)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(205, 21)
         Me.Label1.TabIndex = 2
@@ -732,9 +732,9 @@ Partial Class FrmRpDsj07
         Me.txtCodOperIni.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodOperIni.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCodOperIni.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodOperIni.Location = New System.Drawing.Point(8, 39)
+        Me.txtCodOperIni.Location = New System.Drawing.Point(10, 158)
         Me.txtCodOperIni.Name = "txtCodOperIni"
-        Me.txtCodOperIni.Size = New System.Drawing.Size(219, 24)
+        Me.txtCodOperIni.Size = New System.Drawing.Size(200, 27)
         Me.txtCodOperIni.TabIndex = 7
         '
         'Label21
@@ -743,26 +743,26 @@ Partial Class FrmRpDsj07
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(638, 40)
+        Me.Label21.Location = New System.Drawing.Point(300, 72)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(155, 18)
+        Me.Label21.Size = New System.Drawing.Size(40, 18)
         Me.Label21.TabIndex = 10
         Me.Label21.Text = "Fin"
         '
         'dtpFechaF
         '
         Me.dtpFechaF.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaF.Location = New System.Drawing.Point(753, 12)
+        Me.dtpFechaF.Location = New System.Drawing.Point(345, 70)
         Me.dtpFechaF.Name = "dtpFechaF"
-        Me.dtpFechaF.Size = New System.Drawing.Size(36, 21)
+        Me.dtpFechaF.Size = New System.Drawing.Size(120, 21)
         Me.dtpFechaF.TabIndex = 14
         '
         'dtpFechaI
         '
         Me.dtpFechaI.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaI.Location = New System.Drawing.Point(741, 13)
+        Me.dtpFechaI.Location = New System.Drawing.Point(165, 70)
         Me.dtpFechaI.Name = "dtpFechaI"
-        Me.dtpFechaI.Size = New System.Drawing.Size(48, 21)
+        Me.dtpFechaI.Size = New System.Drawing.Size(120, 21)
         Me.dtpFechaI.TabIndex = 13
         '
         'PnlRango
@@ -780,7 +780,7 @@ Partial Class FrmRpDsj07
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.Label3.Location = New System.Drawing.Point(115, 27)
+        Me.Label3.Location = New System.Drawing.Point(320, 25)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(441, 22)
         Me.Label3.TabIndex = 41

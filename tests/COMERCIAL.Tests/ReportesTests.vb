@@ -348,4 +348,42 @@ Public Class ReportesTests
             Assert.Equal({"MIERCOLES", "JUEVES", "VIERNES", "SABADO", "DOMINGO", "LUNES", "MARTES"}, Enumerable.Range(6, 7).Select(Function(c) rejilla.Columns(c).HeaderText))
         End Using
     End Sub
+    ' Trabajo: Reporte Kárdex Global (FrmRptIng22) por rango de folios OP de las dos órdenes, cada
+    ' una con una salida de MP001 a 3: los movimientos salen con sus cantidades e importes (5 → 15,
+    ' 2 → 6) y, en la cultura del programa, la fecha como día/mes/año (antes mes/día).
+    <Fact>
+    Public Sub KardexGlobalDeDosOrdenesDaSusMovimientosConFechaDiaMes()
+        AbreEmpresaDemo()
+        SiembraOrdenes()
+        For Each m As Object() In {New Object() {9557, 5, "9564->OP", New Date(2030, 3, 5)}, New Object() {9558, 2, "9565-P01-000000001->OP", New Date(2030, 3, 6)}}
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CNETO, CCOSTOCAPTURADO, CTEXTOEXTRA1, CFECHA) VALUES (@p0, 0, 2, 1, @p1, @p1 * 3, 3, @p2, @p3)", m)
+            Sql("INSERT INTO tblMovExt (ciddocumen, cidmovimie, loteop, loteprod, lotecom) VALUES (0, @p0, '', 'L' || @p0, 'C' || @p0)", m(0))
+        Next
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptIng22
+                frm.Show()
+                CType(Campo(frm, "chkFolioOP"), CheckBox).Checked = True
+                Using EligeEnBusqueda("9564->OP", avisos)
+                    Llama(frm, "btnFolioIni_Click", frm, EventArgs.Empty)
+                End Using
+                Using EligeEnBusqueda("9565-P01-000000001->OP", avisos)
+                    Llama(frm, "btnFolioFin_Click", frm, EventArgs.Empty)
+                End Using
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                frm.Hide()
+                Assert.Empty(avisos)
+                Dim filas = CType(Campo(frm, "dgvReporte"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+                Assert.Equal({"05/03/2030", "06/03/2030"}, filas.Select(Function(r) CStr(r.Cells(3).Value)))
+                Assert.Equal({5.0, 2.0}, filas.Select(Function(r) CDbl(r.Cells(13).Value)))
+                Assert.Equal({15.0, 6.0}, filas.Select(Function(r) CDbl(r.Cells(16).Value)))
+            End Using
+                        End Sub)
+        Finally
+            Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9557, 9558)")
+            Sql("DELETE FROM tblMovExt WHERE cidmovimie IN (9557, 9558)")
+            BorraOrdenes()
+        End Try
+    End Sub
 End Class

@@ -254,7 +254,7 @@ Partial Public Class FRMPLN04
                     Operacion = e_Upd
                 End If
                 ExError = ""
-                ' the host's SDK is opened here: the worker thread has no open company of its own
+                ' The host's SDK is opened on this thread; the worker thread has no company path of its own.
                 Call New ClsFuncionesSDK().iniciaSDK()
                 BW.RunWorkerAsync()
             Else

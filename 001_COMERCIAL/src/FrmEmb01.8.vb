@@ -8,7 +8,7 @@ Partial Public Class FrmEmb01
 
 
     ''' <summary>
-    ''' Resets the screen for a new shipment: all groups are locked and only Agregar and Aceptar are
+    ''' Resets the screen for a new shipment: all groups are open and only Agregar and Aceptar are
     ''' enabled.
     ''' </summary>
     Private Sub tstcancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstNuevo.Click
@@ -18,12 +18,12 @@ Partial Public Class FrmEmb01
             DgvDetalle.Rows.Clear()
             Call IClsLlenaControl.Mensaje(LblInfo, picMsg)
 
-            grb01.Enabled = False
-            grb02.Enabled = False
-            grb03.Enabled = False
-            grb04.Enabled = False
-            grb05.Enabled = False
-            grb06.Enabled = False
+            grb01.Enabled = True
+            grb02.Enabled = True
+            grb03.Enabled = True
+            grb04.Enabled = True
+            grb05.Enabled = True
+            grb06.Enabled = True
             ActivarDesactivar(True, True, False, False, False, False, False)
             Me.txtInstruccion.Enabled = True
             txtEstatus.Text = ""
@@ -132,7 +132,7 @@ Partial Public Class FrmEmb01
                 TotalRows = dgvEmbarques.Rows.Count + dtDigesto.Rows.Count
                 For i As Integer = dgvEmbarques.Rows.Count To TotalRows - 1
                     dgvEmbarques.Rows.Add()
-                    dgvEmbarques.Rows(i).Cells("folio_nombre").Value = dtDigesto(j).Item("Comentario01").ToString
+                    dgvEmbarques.Rows(i).Cells("folio_nombre").Value = dtDigesto(j).Item("folio").ToString
                     dgvEmbarques.Rows(i).Cells("pedido").Value = dtDigesto(j).Item("Pedido").ToString
                     dgvEmbarques.Rows(i).Cells("lote").Value = dtDigesto(j).Item("lote").ToString
                     dgvEmbarques.Rows(i).Cells("pedidoCli").Value = dtDigesto(j).Item("PedidoCli").ToString
@@ -142,7 +142,7 @@ Partial Public Class FrmEmb01
                     ' If several products share the id, the last match fills the cell. If none
                     ' matches, Cproducto stays empty.
                     Dim query = From producto In dtProducto
-                                Where producto.Field(Of String)("Cidprodu01") = idProducto
+                                Where producto.Field(Of Object)("Cidprodu01") = idProducto
                                 Select New With {.Ccodigop01 = producto.Field(Of Object)("Ccodigop01")}
 
                     For Each p In query
@@ -233,7 +233,7 @@ Partial Public Class FrmEmb01
                     grb04.Enabled = True
                     grb05.Enabled = True
                     grb06.Enabled = True
-                    ActivarDesactivar(False, True, True, True, False, False, False)
+                    ActivarDesactivar(False, True, True, True, True, False, True)
                     ' Clearing the status lets F4 delete lines in dgvEmbarques_KeyUp.
                     txtEstatus.Text = ""
                 End If
@@ -263,9 +263,9 @@ Partial Public Class FrmEmb01
 
         Try
             If dgvEmbarques.RowCount > 0 Then
-                ' Column 11 is found by position, so reordering the grid columns changes which
-                ' click toggles backorder.
-                If dgvEmbarques.CurrentCell.ColumnIndex = 11 Then
+                ' Column 21 (Mover) is found by position, so reordering the grid columns changes
+                ' which click toggles backorder.
+                If dgvEmbarques.CurrentCell.ColumnIndex = 21 Then
                     If dgvEmbarques("dActivo", dgvEmbarques.CurrentRow.Index).Value = True Then
                         dgvEmbarques("Backorder", dgvEmbarques.CurrentRow.Index).Value = True
                         ContMov += 1

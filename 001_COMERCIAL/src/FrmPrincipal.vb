@@ -128,7 +128,7 @@ Public Class FrmPrincipal
 
     ''' <summary>
     ''' Secuencia de inicio: tipo de sistema (FrmGen18 la primera vez), servidor SQL (FrmGen15 la
-    ''' primera vez, en los tipos SQL), acceso del usuario (FrmAcceso), empresa (FrmGen001_Empresas,
+    ''' primera vez, en los tipos SQL), licencia (en AdminPAQ), acceso del usuario (FrmAcceso), empresa (FrmGen001_Empresas,
     ''' que crea sus tablas) y el menú por los permisos del usuario. False si el usuario sale.
     ''' </summary>
     Friend Function IniciaSesion() As Boolean
@@ -139,6 +139,12 @@ Public Class FrmPrincipal
             OdbConnection.sTipoSistema = iRegistroAdminPaq.set_TipoSystem()
         End If
         If OdbConnection.sTipoSistema = "" Then Return False
+        ' En AdminPAQ el inicio pasa por la licencia (Librerias.SL, que lee el registro de AdminPAQ) antes del acceso;
+        ' si la rechaza, no da el servidor de los datos (y pide Application.Exit) y el programa termina.
+        If OdbConnection.sTipoSistema = "AdminPAQ" Then
+            Dim modulos As New Librerias.Modulos
+            If Not rush.Verificar(modulos) OrElse modulos.Servidor = "" Then Return False
+        End If
 
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
             If iRegistroAdminPaq.get_informacion_Produccion() = 0 Then

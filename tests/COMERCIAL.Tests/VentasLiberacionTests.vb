@@ -79,6 +79,49 @@ Public Class VentasLiberacionTests
         Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
     End Sub
 
+    ' Un folio que no existe limpia la forma; F3 elige el 9304 ("9304->", sin serie): se ven solo sus
+    ' partidas, la contraseña se vuelve a capturar y la liberación marca ese pedido, no el 9303.
+    <Fact>
+    Public Sub TesoreriaLiberaSoloElPedidoElegidoConF3()
+        AbreEmpresaDemo()
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
+        SiembraEstado(9301, "LIBERADO CRÉDITO", 10)
+        SiembraEstado(9302, "T", 40)
+        SiembraPedido(9303, 1, 15)
+        SiembraPedido(9304, 1, 15)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = Contesta("¿Desea autorizar", DialogResult.Yes, avisos)
+        Dim frm As New FrmTes01
+        Try
+            frm.Show()
+            Pausa(2)
+            Dim folio As TextBox = CType(Campo(frm, "TxtNoPedido"), TextBox)
+            Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+            folio.Text = "9399"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Assert.Equal("", folio.Text)
+            Dim elige As Timer = EligeEnBusqueda("9304->", avisos)
+            Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+            elige.Stop()
+            Assert.Empty(avisos)
+            Assert.Equal("9304", folio.Text)
+            Assert.Equal("", CType(Campo(frm, "Txtserie"), TextBox).Text)
+            Assert.Equal(1, CType(Campo(frm, "DgvPedidos"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.True(pwd.Enabled)
+            pwd.Text = "admin"
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Assert.Equal(1, CInt(Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9304).Rows(0)(0)))
+            Assert.Equal(0, CInt(Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9303).Rows(0)(0)))
+            Assert.Equal(15, CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9303).Rows(0)(0)))
+        Finally
+            t.Stop()
+            frm.Close()
+            BorraPedido(9303)
+            BorraPedido(9304)
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ValidacionQuitaLaMarcaDePendienteDelPedidoElegido()
         AbreEmpresaDemo()
@@ -139,6 +182,48 @@ Public Class VentasLiberacionTests
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0", 9321)
         If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
         BorraPedido(9320)
+    End Sub
+
+    ' El folio tecleado (y Tab) carga solo ese pedido: totales del documento, código del cliente,
+    ' estado y sus partidas en las columnas de la rejilla (Idprod, OrdCli = movimiento, idAlmacen).
+    <Fact>
+    Public Sub LiberacionDeVentasMuestraElPedidoTecleado()
+        AbreEmpresaDemo()
+        SiembraEstado(9382, "EN VENTAS 9382", 10)
+        SiembraPedido(9381, 0, 9382)
+        SiembraPedido(9383, 0, 9382)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3, CIDALMACEN=1 WHERE CIDDOCUMENTO IN (9381, 9383)")
+        Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=9381")
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9381', 'Centro')")
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9381"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Assert.Empty(avisos)
+            Assert.Equal("100.00", CType(Campo(frm, "TxtNeto"), TextBox).Text)
+            Assert.Equal("116.00", CType(Campo(frm, "TxtTotal"), TextBox).Text)
+            Assert.Equal("C001", CType(Campo(frm, "TxtCodigo"), TextBox).Text.Trim)
+            Assert.Equal("EN VENTAS 9382", CType(Campo(frm, "LblEdo"), Label).Text)
+            Dim dgv As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+            Dim filas = dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+            Assert.Single(filas)
+            Assert.Equal("PT001", CStr(filas(0).Cells(0).Value))
+            Assert.Equal("1", CStr(filas(0).Cells("Idprod").Value))
+            Assert.Equal("9381", CStr(filas(0).Cells("OrdCli").Value))
+            Assert.Equal("1", CStr(filas(0).Cells("idAlmacen").Value))
+        Finally
+            t.Stop()
+            frm.Close()
+            BorraPedido(9381)
+            BorraPedido(9383)
+            Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9381'")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9382")
+        End Try
     End Sub
 
     <Fact>

@@ -298,6 +298,40 @@ Public Class AlmacenTests
         Return CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9470 AND seccion=3")(0)(0))
     End Function
 
+    ' FrmAlm06 Distribuir › Libre: las órdenes 9470 y 9473 (10 de MP001 cada una) se pasan a la lista,
+    ' Filtrar trae su materia prima y Aceptar reparte los 6 capturados según la explosión (3 y 3).
+    <Fact>
+    Public Sub DistribucionLibreReparteLaCantidadEntreLasOrdenes()
+        AbreEmpresaDemo()
+        SiembraOrden9470()
+        Sql("DELETE FROM planea_produccion WHERE orden=9473")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+            "SELECT 9473, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo FROM planea_produccion WHERE orden=9470")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
+                    frm.Show()
+                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    frm.rdbLibre.Checked = True
+                    For Each orden In {"9470->OP", "9473->OP"}
+                        frm.dgvFuente.CurrentCell = frm.dgvFuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = orden).Cells(1)
+                        Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                    Next
+                    Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                    Dim mp As DataGridViewRow = frm.dgvMateriaPrima.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001")
+                    mp.Cells(4).Value = "6"
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvDistribucion.RowCount = 2, String.Join(" | ", avisos))
+                    Assert.Equal({"9470->OP|3|1", "9473->OP|3|1"}, frm.dgvDistribucion.Rows.Cast(Of DataGridViewRow).
+                                 Select(Function(r) r.Cells(0).Value & "|" & CDbl(r.Cells(4).Value) & "|" & r.Cells(5).Value).OrderBy(Function(x) x).ToArray)
+                End Using
+            End Sub)
+        Finally
+            Sql("DELETE FROM planea_produccion WHERE orden IN (9470, 9473)")
+        End Try
+    End Sub
+
     ' Trabajo: FrmAlm06 Guardar. El renglón de distribución que deja Aceptar (orden, materia prima,
     ' explosión, distribución, almacén, ident, idprodu01) asienta la distribución en el SDK como
     ' salida del concepto 2.

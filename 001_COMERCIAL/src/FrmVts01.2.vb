@@ -199,7 +199,11 @@ Partial Public Class FrmVts01
                 End If
                 ' The cancellation is limited to this folio and the document type last chosen in
                 ' CmbTipoDoc. tipoDocto is set nowhere else.
-                IClsManttoTablas.operacion("UPDATE MGW10008 SET Ccancelado=1,Cafectado=0,Cimpreso =1 WHERE cfolio = " & folio & " AND Cidconce01 = " & tipoDocto)
+                If sTipoSistema = "AdminPAQ" Then
+                    IClsManttoTablas.operacion("UPDATE MGW10008 SET Ccancelado=1,Cafectado=0,Cimpreso =1 WHERE cfolio = " & folio & " AND Cidconce01 = " & tipoDocto)
+                Else
+                    ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CCANCELADO=1,CAFECTADO=0,CIMPRESO=1 WHERE CFOLIO=@p0 AND CIDCONCEPTODOCUMENTO=@p1", folio, tipoDocto)
+                End If
                 cveCancela = CmbMotivo.SelectedValue
                 ' Tracking state 9 is written with the reason only after the document update
                 ' succeeded. If the update throws, no tracking is written.

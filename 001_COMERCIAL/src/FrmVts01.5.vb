@@ -90,9 +90,13 @@ Partial Public Class FrmVts01
         Dim t2 As Double
         Dim saldo As Double
         Dim tol As String
-        t = IClsDevuelveDts.DevuelveValor("sum(ctotal) as total", "mgw10008 ",
-                                          "WHERE ccancelado =0 AND cidclien01 =" & idCli & _
-                                          " and cnatural01=1 AND cfecha <= {^" & Format(IClsLlenaControl.FechaServer, "yyyy/MM/dd") & "}", "S")
+        If sTipoSistema = "AdminPAQ" Then
+            t = IClsDevuelveDts.DevuelveValor("sum(ctotal) as total", "mgw10008 ",
+                                              "WHERE ccancelado =0 AND cidclien01 =" & idCli & _
+                                              " and cnatural01=1 AND cfecha <= {^" & Format(IClsLlenaControl.FechaServer, "yyyy/MM/dd") & "}", "S")
+        Else
+            t = ClsFuncionesTK.ConsultaParametros("SELECT SUM(CTOTAL) FROM admDocumentos WHERE CCANCELADO=0 AND CIDCLIENTEPROVEEDOR=@p0 AND CNATURALEZA=1 AND CFECHA<=@p1", idCli, IClsLlenaControl.FechaServer.Date).Rows(0)(0).ToString
+        End If
 
         ' An empty or NULL sum means the customer has no such sales and counts as zero.
         If t <> "" And t <> "NULL" Then
@@ -100,9 +104,13 @@ Partial Public Class FrmVts01
         Else
             t2 = 0
         End If
-        t = IClsDevuelveDts.DevuelveValor("sum(ctotal) as total", "mgw10008 ",
-                                           "WHERE ccancelado =0 AND cidclien01 =" & idCli & _
-                                            " and cnatural01=0 AND cfecha <= {^" & Format(IClsLlenaControl.FechaServer, "yyyy/MM/dd") & "}", "S")
+        If sTipoSistema = "AdminPAQ" Then
+            t = IClsDevuelveDts.DevuelveValor("sum(ctotal) as total", "mgw10008 ",
+                                               "WHERE ccancelado =0 AND cidclien01 =" & idCli & _
+                                                " and cnatural01=0 AND cfecha <= {^" & Format(IClsLlenaControl.FechaServer, "yyyy/MM/dd") & "}", "S")
+        Else
+            t = ClsFuncionesTK.ConsultaParametros("SELECT SUM(CTOTAL) FROM admDocumentos WHERE CCANCELADO=0 AND CIDCLIENTEPROVEEDOR=@p0 AND CNATURALEZA=0 AND CFECHA<=@p1", idCli, IClsLlenaControl.FechaServer.Date).Rows(0)(0).ToString
+        End If
         If t <> "" And t <> "NULL" Then
             tf = t
         Else
@@ -114,7 +122,11 @@ Partial Public Class FrmVts01
         saldo = tf + TxtTotal.Text - t2
 
 
-        tol = IClsDevuelveDts.DevuelveValor("climitec01", "mgw10002", "WHERE cidclien01 =" & idCli, "S")
+        If sTipoSistema = "AdminPAQ" Then
+            tol = IClsDevuelveDts.DevuelveValor("climitec01", "mgw10002", "WHERE cidclien01 =" & idCli, "S")
+        Else
+            tol = ClsFuncionesTK.ConsultaParametros("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=@p0", idCli).Rows(0)(0).ToString
+        End If
         ' A NULL credit limit becomes 10000000000, so a customer without a limit practically never
         ' fails this check.
         If tol = "NULL" Then

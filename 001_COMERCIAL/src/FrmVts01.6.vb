@@ -232,7 +232,16 @@ Partial Public Class FrmVts01
         fecha = IClsLlenaControl.FechaServer
         depto = Trim(IClsDevuelveDts.DevuelveValor("Depto", "tblconceptostk", "WHERE Ident=20 AND ctipodoc=10", "S"))
 
-        If IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE cfolio = " & TxtNoPedido.Text) = False Then
+        If sTipoSistema <> "AdminPAQ" Then
+            Dim existe As Boolean = IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE cfolio = " & TxtNoPedido.Text)
+            Dim valores As Object() = {CDec(TxtNoPedido.Text), idEdo, Trim(depto), If(ChkEtiqueta.Checked, 1, 0), If(ChkReetiqueta.Checked, 1, 0), Val(observ), fecha}
+            If existe = False Then
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)", valores)
+            Else
+                ClsFuncionesTK.ConsultaParametros("UPDATE Seguimiento SET Estado=@p1,depto=@p2,Etiquetas=@p3,agrupa_lot=@p4,Observacio=@p5,Fecha=@p6 WHERE cfolio=@p0", valores)
+            End If
+            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)", valores)
+        ElseIf IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE cfolio = " & TxtNoPedido.Text) = False Then
             IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
             IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
         Else

@@ -140,6 +140,7 @@ CREATE TABLE [dbo].[admDatosAddenda](
 CREATE TABLE [dbo].[admDocumentos](
 	[CIDDOCUMENTO] [int] NOT NULL,
 	[CBANDATOSENVIO] [int] NULL DEFAULT ((0)),
+	[CAFECTADO] [int] NULL DEFAULT ((0)),
 	[CCANCELADO] [int] NULL DEFAULT ((0)),
 	[CESTADOCONTABLE] [int] NULL DEFAULT ((0)),
 	[CFECHA] [datetime] NULL,

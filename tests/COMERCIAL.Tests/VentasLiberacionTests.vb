@@ -226,6 +226,57 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' Verif. Crédito suma los documentos del cliente en el servidor SQL contra su límite, y Cancelar
+    ' Pedido (motivo, "Sí" y contraseña) cancela el documento y deja el estado 9 con su motivo.
+    <Fact>
+    Public Sub LiberacionVerificaElCreditoYCancelaElPedido()
+        AbreEmpresaDemo()
+        SiembraPedido(9384, 0, 2)
+        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=1 WHERE CIDDOCUMENTO=@p0", 9384)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3 WHERE CIDDOCUMENTO=@p0", 9384)
+        Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=@p0", 9384)
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9384', 'Centro')")
+        SiembraEstado(9385, "V", 40)
+        Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = Contesta("Deseas cancelar", DialogResult.Yes, avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9384"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Dim info As Label = CType(Campo(frm, "LblInfo"), Label)
+            For Each caso In {New With {.limite = 50, .texto = "El cliente a excedido su limite de crédito..."}, New With {.limite = 1000000, .texto = "El cliente tiene autorización de crédito"}}
+                Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", caso.limite)
+                Llama(frm, "tstVerifica_Click", frm, EventArgs.Empty)
+                Assert.Equal(caso.texto, info.Text)
+            Next
+            ' el usuario pasa al botón (el LostFocus del folio vuelve a cargar el pedido) y captura la contraseña
+            Dim cancelar As Button = CType(Campo(frm, "BtnCanPedido"), Button)
+            Assert.True(cancelar.Enabled)
+            cancelar.Focus()
+            Pausa(0.3)
+            CType(Campo(frm, "CmbMotivo"), ComboBox).SelectedValue = 9385D
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+            Llama(frm, "BtnCanPedido_Click", frm, EventArgs.Empty)
+            Assert.Equal({"Deseas cancelar este documento..verifica si tu motivo de cancelación es el correcto!!"}, avisos.ToArray())
+            Assert.Equal("El pedido ha sido cancelado", info.Text)
+            Assert.Equal(1, CInt(Sql("SELECT CCANCELADO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9384).Rows(0)(0)))
+            Dim seg As DataRow = Sql("SELECT estado, observacio FROM seguimiento WHERE cfolio=@p0", 9384).Rows(0)
+            Assert.Equal({9, 9385}, {CInt(seg(0)), CInt(seg(1))})
+            Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=9", 9384).Rows.Count)
+        Finally
+            t.Stop()
+            frm.Close()
+            Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
+            BorraPedido(9384)
+            Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9384'")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9385")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LiberacionDeVentasCargaLosPedidosDelServidorSql()
         AbreEmpresaDemo()

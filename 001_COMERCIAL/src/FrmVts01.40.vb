@@ -21,13 +21,18 @@ Partial Public Class FrmVts01
     'tras buscar un pedido queda habilitado el grupo del motivo de cancelación
     Private Const ActualizaCambioMoneda As Boolean = True
 
-    'nivel del usuario (autoproces de tbl00001tk); sólo el nivel 5 captura la contraseña de liberación
+    'nivel del usuario (autoproces de tbl00001tk, en la base de los usuarios como la clave de Load); sólo el
+    'nivel 5 captura la contraseña de liberación
     Private ReadOnly Property vgNivelUsuario As Integer
         Get
+            Dim rutaEmpresa As String = FrmPrincipal.PRutaEmpresa
             Try
+                CreaConnection(If(sTipoSistema = "AdminPAQ", Mid(rutaEmpresa, 1, rutaEmpresa.LastIndexOf("\")), "CompacWAdmin"), sTipoSistema)
                 Dim dt As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT autoproces FROM tbl00001tk WHERE iduser = @p0", FrmPrincipal.Usuario)
                 If dt.Rows.Count > 0 Then Return CInt(Val(dt.Rows(0)(0).ToString))
             Catch ex As Exception
+            Finally
+                CreaConnection(rutaEmpresa, sTipoSistema)
             End Try
             Return 0
         End Get

@@ -846,8 +846,8 @@ Partial Class FrmVts01
         Me.Panel1.BackgroundImage = My.Resources.Resources.BarraM
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel1.Controls.Add(Me.Label11)
-        Me.Panel1.Controls.Add(Me.Panel14)
         Me.Panel1.Controls.Add(Me.txtPwd)
+        Me.Panel1.Controls.Add(Me.Panel14)
         Me.Panel1.Controls.Add(Me.Label12)
         Me.Panel1.Controls.Add(Me.LblEdo)
         Me.Panel1.Controls.Add(Me.ToolStrip1)
@@ -862,7 +862,7 @@ Partial Class FrmVts01
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Blue
-        Me.Label11.Location = New System.Drawing.Point(24, 18)
+        Me.Label11.Location = New System.Drawing.Point(1000, 18)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(44, 13)
         Me.Label11.TabIndex = 37
@@ -871,7 +871,7 @@ Partial Class FrmVts01
         'Panel14
         '
         Me.Panel14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel14.Location = New System.Drawing.Point(1253, 17)
+        Me.Panel14.Location = New System.Drawing.Point(1050, 17)
         Me.Panel14.Name = "Panel14"
         Me.Panel14.Size = New System.Drawing.Size(175, 18)
         Me.Panel14.TabIndex = 31
@@ -880,7 +880,7 @@ Partial Class FrmVts01
         '
         Me.txtPwd.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtPwd.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtPwd.Location = New System.Drawing.Point(1255, 19)
+        Me.txtPwd.Location = New System.Drawing.Point(1052, 19)
         Me.txtPwd.Name = "txtPwd"
         Me.txtPwd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(35)
         Me.txtPwd.Size = New System.Drawing.Size(170, 14)

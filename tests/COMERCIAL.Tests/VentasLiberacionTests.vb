@@ -238,6 +238,13 @@ Public Class VentasLiberacionTests
         Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9384', 'Centro')")
         SiembraEstado(9385, "V", 40)
         Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
+        ' el usuario es de nivel 5 (autoproces en la base de los usuarios): captura la contraseña
+        Dim nivel = Sub(valor As Integer)
+                        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+                        Sql("UPDATE tbl00001tk SET autoproces=@p0 WHERE iduser=1", valor)
+                        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+                    End Sub
+        nivel(5)
         Dim avisos As New List(Of String)
         Dim t As Timer = Contesta("Deseas cancelar", DialogResult.Yes, avisos)
         Dim frm As New FrmVts01
@@ -248,6 +255,7 @@ Public Class VentasLiberacionTests
             CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9384"
             Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
             Dim info As Label = CType(Campo(frm, "LblInfo"), Label)
+            Assert.True(CType(Campo(frm, "txtPwd"), TextBox).Enabled)
             For Each caso In {New With {.limite = 50, .texto = "El cliente a excedido su limite de crédito..."}, New With {.limite = 1000000, .texto = "El cliente tiene autorización de crédito"}}
                 Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", caso.limite)
                 Llama(frm, "tstVerifica_Click", frm, EventArgs.Empty)
@@ -270,6 +278,7 @@ Public Class VentasLiberacionTests
         Finally
             t.Stop()
             frm.Close()
+            nivel(0)
             Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
             BorraPedido(9384)
             Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9384'")

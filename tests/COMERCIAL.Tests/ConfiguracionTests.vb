@@ -102,6 +102,27 @@ Public Class ConfiguracionTests
         End Using
     End Sub
 
+    ' FrmCng01 abre con sólo la pestaña de Control de procesos: termina de cargar (datCargados = 1) y
+    ' muestra los usuarios y los procesos, sin tocar las rejillas de la pestaña de correos que quitó.
+    <Fact>
+    Public Sub ControlDeProcesosDeFrmCng01TerminaDeCargar()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmCng01
+        Try
+            frm.Show()
+            Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
+            Assert.Equal(1, CByte(Campo(frm, "datCargados")))
+            Assert.True(frm.dgvAutorUsuarios.RowCount > 0)
+            Assert.Equal("Proceso Terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
+            Assert.Empty(avisos)
+        Finally
+            t.Stop()
+            frm.Hide()
+        End Try
+    End Sub
+
     ' Alta de usuario (FrmGen07: Nuevo, datos, Guardar) en tbl00001tk de CompacWAdmin.
     <Fact>
     Public Sub UsuarioNuevoDeFrmGen07SeGuardaEnTbl00001tk()
@@ -136,7 +157,8 @@ Public Class ConfiguracionTests
         AbreEmpresaDemo()
         OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
         Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRE")
-        Sql("INSERT INTO tbl00001tk(paterno, materno, nombre, clave, acceso, seguridad, email) VALUES ('RUIZ', '', 'LUIS', @p0, 1, 1, 'l@x.mx')", "USRE")
+        ' Con iduser propio: en la ruta SQL la forma no deja borrar al usuario 3.
+        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, email) VALUES (9601, 'RUIZ', '', 'LUIS', @p0, 1, 1, 'l@x.mx')" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF", "USRE")
         Dim avisos As New List(Of String)
         Dim t = CierraAvisos(avisos)
         Dim frm As New FrmGen07
@@ -311,6 +333,33 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' FrmRh01: una clave de máquina escrita (no la F3) se busca al dejar la caja: trae nombre y ciclos.
+    <Fact>
+    Public Sub ClaveDeMaquinaEscritaEnFrmRh01TraeNombreYCiclos()
+        AbreEmpresaDemo()
+        SiembraMaquinas()
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmRh01
+        Try
+            EnCulturaMx(Sub()
+                frm.Show()
+                EsperaCarga(frm)
+                Llama(frm, "txtCodigoM_KeyDown", frm, New KeyEventArgs(Keys.M))
+                CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
+                Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
+                Assert.Equal("PRENSA 9901", CType(Campo(frm, "txtNombreM"), TextBox).Text)
+                Assert.Equal(2, CType(Campo(frm, "cmbTurnos"), ComboBox).Items.Count)
+                Assert.Empty(avisos)
+            End Sub)
+        Finally
+            t.Stop()
+            CType(Campo(frm, "txtCodigoM"), TextBox).Text = ""
+            frm.Hide()
+            BorraMaquinas()
+        End Try
+    End Sub
+
     ' Días no laborales (FrmRh01): Nuevo, máquina, ciclo y fecha, Guardar; luego Eliminar ese renglón.
     <Fact>
     Public Sub DiaNoLaboralDeFrmRh01SeGuardaYSeElimina()
@@ -379,6 +428,35 @@ Public Class ConfiguracionTests
             t.Stop()
             frm.Hide()
             BorraMaquinas()
+        End Try
+    End Sub
+
+    ' Validación de movimientos (FrmUti01, por orden): sobre el rango 9701..9702, las etapas MA-3 de
+    ' órdenes sin entradas de producción se borran; la orden fuera del rango (9703) queda.
+    <Fact>
+    Public Sub ValidacionDeMovimientosDeFrmUti01RecorreElRangoDeOrdenes()
+        AbreEmpresaDemo()
+        Dim borra = Sub() Sql("DELETE FROM planea_produccion WHERE orden IN (9701, 9702, 9703)")
+        borra()
+        For Each orden In {9701, 9702, 9703}
+            Sql("INSERT INTO planea_produccion(padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, bcierrecos, bactiva, ent_prod, salida_act, proceso, cantidad_u) " &
+                "VALUES ('0', @p0, 1, 1, @p1, '', 'OP', '', 0, 0, 0, 0, '', 1), (@p0, @p2, 1, 3, @p1, '', 'OP', '', 0, 0, 0, 0, 'MA-3', 1)", "C" & orden, orden, "M" & orden)
+        Next
+        Dim avisos As New List(Of String)
+        Dim t = CierraAvisos(avisos)
+        Dim frm As New FrmUti01
+        Try
+            frm.Show()
+            CType(Campo(frm, "txtOrdInicio"), TextBox).Text = "9701->OP"
+            CType(Campo(frm, "txtOrdFin"), TextBox).Text = "9702->OP"
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Pausa(0.5)
+            Assert.Equal({"9703"}, Sql("SELECT orden FROM planea_produccion WHERE proceso = 'MA-3' AND orden IN (9701, 9702, 9703)").Rows.Cast(Of DataRow).Select(Function(r) CStr(CInt(r(0)))).ToArray())
+            Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos.ToArray())
+        Finally
+            t.Stop()
+            frm.Hide()
+            borra()
         End Try
     End Sub
 

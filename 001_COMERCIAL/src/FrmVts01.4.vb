@@ -199,10 +199,15 @@ Partial Public Class FrmVts01
                                 Dim fechaServer As Date
                                 fechaServer = Me.IClsLlenaControl.FechaServer
 
-                                Me.IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" &
-                                folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Me.estatusPedido & ",'" & Trim(departamento) & "'," & etiquetas & "," &
-                                 descon & "," & motivo & "," &
-                           fechaServer.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
+                                If sTipoSistema = "AdminPAQ" Then
+                                    Me.IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" &
+                                    folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Me.estatusPedido & ",'" & Trim(departamento) & "'," & etiquetas & "," &
+                                     descon & "," & motivo & "," &
+                               fechaServer.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
+                                Else
+                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)",
+                                                                      folio, Me.estatusPedido, Trim(departamento), If(Me.ChkEtiqueta.Checked, 1, 0), If(Me.ChkReetiqueta.Checked, 1, 0), Val(motivo), fechaServer)
+                                End If
                                 MsgBox("Se ha solicitado la suspención del pedido", MsgBoxStyle.Information)
                             Case 1
                                 Me.IClsLlenaControl.Mensaje(Me.LblInfo, Me.picMensajes, "Error durante el envío de mensajes, la operación solicitada no se realizará, favor de intentarlo nuevamente", 7)

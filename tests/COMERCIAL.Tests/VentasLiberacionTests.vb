@@ -286,6 +286,90 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' Un servidor SMTP mínimo en 127.0.0.1 que acepta un mensaje; recibido queda en True al terminar DATA.
+    Private Class BuzonSmtp
+        Public ReadOnly Puerto As Integer
+        Public Recibido As Boolean
+        Private ReadOnly escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Public Sub New()
+            escucha.Start()
+            Puerto = CType(escucha.LocalEndpoint, Net.IPEndPoint).Port
+            Dim hilo As New Threading.Thread(AddressOf Atiende) With {.IsBackground = True}
+            hilo.Start()
+        End Sub
+        Private Sub Atiende()
+            Using cliente = escucha.AcceptTcpClient(), flujo = cliente.GetStream(), lee As New IO.StreamReader(flujo), escribe As New IO.StreamWriter(flujo) With {.AutoFlush = True, .NewLine = vbCrLf}
+                escribe.WriteLine("220 buzon")
+                Dim linea As String = lee.ReadLine()
+                While linea IsNot Nothing
+                    If linea.StartsWith("DATA", StringComparison.OrdinalIgnoreCase) Then
+                        escribe.WriteLine("354 datos")
+                        Do
+                            linea = lee.ReadLine()
+                        Loop Until linea Is Nothing OrElse linea = "."
+                        Recibido = True
+                        escribe.WriteLine("250 recibido")
+                    ElseIf linea.StartsWith("QUIT", StringComparison.OrdinalIgnoreCase) Then
+                        escribe.WriteLine("221 adios")
+                        Exit While
+                    Else
+                        escribe.WriteLine("250 ok")
+                    End If
+                    linea = lee.ReadLine()
+                End While
+            End Using
+            escucha.Stop()
+        End Sub
+    End Class
+
+    ' Solicitar Suspensión (motivo, "Sí" y contraseña) envía el aviso por correo a la lista de la
+    ' operación 7 y deja en seguimientolog el estado actual del pedido con el motivo.
+    <Fact>
+    Public Sub LiberacionSolicitaLaSuspensionDelPedido()
+        AbreEmpresaDemo()
+        SiembraPedido(9386, 0, 2)
+        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=1 WHERE CIDDOCUMENTO=@p0", 9386)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3 WHERE CIDDOCUMENTO=@p0", 9386)
+        Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=@p0", 9386)
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9386', 'Centro')")
+        SiembraEstado(9387, "V", 40)
+        Dim buzon As New BuzonSmtp()
+        Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+        Sql("INSERT INTO tbl00001tk (iduser, nombre, email, servsmtp, puerto, seguridad) VALUES (1, 'ADMINISTRADOR', 'ventas@demo.mx', '127.0.0.1', @p0, 0)", buzon.Puerto)
+        Sql("DELETE FROM tbl00002tk WHERE operacion=7")
+        Sql("INSERT INTO tbl00002tk (operacion, subopera, para_to) VALUES (7, 1, '1')")
+        Dim avisos As New List(Of String)
+        Dim t As Timer = Contesta("Desea suspender", DialogResult.Yes, avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9386"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Dim solicitar As Button = CType(Campo(frm, "BtnSolicitud"), Button)
+            Assert.True(solicitar.Enabled)
+            solicitar.Focus()
+            Pausa(0.3)
+            CType(Campo(frm, "CmbMotivo"), ComboBox).SelectedValue = 9387D
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+            Llama(frm, "BtnSolicitud_Click", frm, EventArgs.Empty)
+            Pausa(0.5)
+            Assert.True(buzon.Recibido)
+            Assert.Contains("Se ha solicitado la suspención del pedido", avisos)
+            Dim log As DataRow = Sql("SELECT estado, observacio FROM seguimientolog WHERE cfolio=@p0", 9386).Rows(0)
+            Assert.Equal({2, 9387}, {CInt(log(0)), CInt(log(1))})
+        Finally
+            t.Stop()
+            frm.Close()
+            Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+            Sql("DELETE FROM tbl00002tk WHERE operacion=7")
+            BorraPedido(9386)
+            Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9386'")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9387")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LiberacionDeVentasCargaLosPedidosDelServidorSql()
         AbreEmpresaDemo()

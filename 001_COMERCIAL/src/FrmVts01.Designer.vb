@@ -483,7 +483,7 @@ Partial Class FrmVts01
         Me.GrpMotivo.Controls.Add(Me.BtnSolicitud)
         Me.GrpMotivo.Location = New System.Drawing.Point(2, 516)
         Me.GrpMotivo.Name = "GrpMotivo"
-        Me.GrpMotivo.Size = New System.Drawing.Size(214, 63)
+        Me.GrpMotivo.Size = New System.Drawing.Size(214, 77)
         Me.GrpMotivo.TabIndex = 2
         Me.GrpMotivo.TabStop = False
         Me.GrpMotivo.Text = "Motivo solicitud de suspensión o cancelación del pedido"
@@ -504,7 +504,7 @@ Partial Class FrmVts01
         '
         Me.BtnCanPedido.Image = My.Resources.Resources.cancela_Ped
         Me.BtnCanPedido.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BtnCanPedido.Location = New System.Drawing.Point(4, 39)
+        Me.BtnCanPedido.Location = New System.Drawing.Point(4, 38)
         Me.BtnCanPedido.Name = "BtnCanPedido"
         Me.BtnCanPedido.Size = New System.Drawing.Size(205, 21)
         Me.BtnCanPedido.TabIndex = 25
@@ -515,9 +515,9 @@ Partial Class FrmVts01
         '
         Me.BtnSolicitud.Image = My.Resources.Resources.suspencion
         Me.BtnSolicitud.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BtnSolicitud.Location = New System.Drawing.Point(4, 15)
+        Me.BtnSolicitud.Location = New System.Drawing.Point(4, 59)
         Me.BtnSolicitud.Name = "BtnSolicitud"
-        Me.BtnSolicitud.Size = New System.Drawing.Size(205, 20)
+        Me.BtnSolicitud.Size = New System.Drawing.Size(205, 17)
         Me.BtnSolicitud.TabIndex = 24
         Me.BtnSolicitud.Text = "   Solicitar Suspensión"
         Me.BtnSolicitud.UseVisualStyleBackColor = True

@@ -327,7 +327,8 @@ Public Class VentasLiberacionTests
     <Fact>
     Public Sub LiberacionSolicitaLaSuspensionDelPedido()
         AbreEmpresaDemo()
-        SiembraPedido(9386, 0, 2)
+        SiembraEstado(9388, "EN VENTAS 9388", 10)
+        SiembraPedido(9386, 0, 9388)
         Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=1 WHERE CIDDOCUMENTO=@p0", 9386)
         Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3 WHERE CIDDOCUMENTO=@p0", 9386)
         Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=@p0", 9386)
@@ -358,7 +359,7 @@ Public Class VentasLiberacionTests
             Assert.True(buzon.Recibido)
             Assert.Contains("Se ha solicitado la suspención del pedido", avisos)
             Dim log As DataRow = Sql("SELECT estado, observacio FROM seguimientolog WHERE cfolio=@p0", 9386).Rows(0)
-            Assert.Equal({2, 9387}, {CInt(log(0)), CInt(log(1))})
+            Assert.Equal({9388, 9387}, {CInt(log(0)), CInt(log(1))})
         Finally
             t.Stop()
             frm.Close()
@@ -366,7 +367,7 @@ Public Class VentasLiberacionTests
             Sql("DELETE FROM tbl00002tk WHERE operacion=7")
             BorraPedido(9386)
             Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9386'")
-            Sql("DELETE FROM tblconceptostk WHERE ident=9387")
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9387, 9388)")
         End Try
     End Sub
 

@@ -226,6 +226,151 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' Verif. Crédito suma los documentos del cliente en el servidor SQL contra su límite, y Cancelar
+    ' Pedido (motivo, "Sí" y contraseña) cancela el documento y deja el estado 9 con su motivo.
+    <Fact>
+    Public Sub LiberacionVerificaElCreditoYCancelaElPedido()
+        AbreEmpresaDemo()
+        SiembraPedido(9384, 0, 2)
+        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=1 WHERE CIDDOCUMENTO=@p0", 9384)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3 WHERE CIDDOCUMENTO=@p0", 9384)
+        Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=@p0", 9384)
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9384', 'Centro')")
+        SiembraEstado(9385, "V", 40)
+        Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
+        ' el usuario es de nivel 5 (autoproces en la base de los usuarios): captura la contraseña
+        Dim nivel = Sub(valor As Integer)
+                        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+                        Sql("UPDATE tbl00001tk SET autoproces=@p0 WHERE iduser=1", valor)
+                        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+                    End Sub
+        nivel(5)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = Contesta("Deseas cancelar", DialogResult.Yes, avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9384"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Dim info As Label = CType(Campo(frm, "LblInfo"), Label)
+            Assert.True(CType(Campo(frm, "txtPwd"), TextBox).Enabled)
+            For Each caso In {New With {.limite = 50, .texto = "El cliente a excedido su limite de crédito..."}, New With {.limite = 1000000, .texto = "El cliente tiene autorización de crédito"}}
+                Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", caso.limite)
+                Llama(frm, "tstVerifica_Click", frm, EventArgs.Empty)
+                Assert.Equal(caso.texto, info.Text)
+            Next
+            ' el usuario pasa al botón (el LostFocus del folio vuelve a cargar el pedido) y captura la contraseña
+            Dim cancelar As Button = CType(Campo(frm, "BtnCanPedido"), Button)
+            Assert.True(cancelar.Enabled)
+            cancelar.Focus()
+            Pausa(0.3)
+            CType(Campo(frm, "CmbMotivo"), ComboBox).SelectedValue = 9385D
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+            Llama(frm, "BtnCanPedido_Click", frm, EventArgs.Empty)
+            Assert.Equal({"Deseas cancelar este documento..verifica si tu motivo de cancelación es el correcto!!"}, avisos.ToArray())
+            Assert.Equal("El pedido ha sido cancelado", info.Text)
+            Assert.Equal(1, CInt(Sql("SELECT CCANCELADO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9384).Rows(0)(0)))
+            Dim seg As DataRow = Sql("SELECT estado, observacio FROM seguimiento WHERE cfolio=@p0", 9384).Rows(0)
+            Assert.Equal({9, 9385}, {CInt(seg(0)), CInt(seg(1))})
+            Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=9", 9384).Rows.Count)
+        Finally
+            t.Stop()
+            frm.Close()
+            nivel(0)
+            Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
+            BorraPedido(9384)
+            Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9384'")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9385")
+        End Try
+    End Sub
+
+    ' Un servidor SMTP mínimo en 127.0.0.1 que acepta un mensaje; recibido queda en True al terminar DATA.
+    Private Class BuzonSmtp
+        Public ReadOnly Puerto As Integer
+        Public Recibido As Boolean
+        Private ReadOnly escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Public Sub New()
+            escucha.Start()
+            Puerto = CType(escucha.LocalEndpoint, Net.IPEndPoint).Port
+            Dim hilo As New Threading.Thread(AddressOf Atiende) With {.IsBackground = True}
+            hilo.Start()
+        End Sub
+        Private Sub Atiende()
+            Using cliente = escucha.AcceptTcpClient(), flujo = cliente.GetStream(), lee As New IO.StreamReader(flujo), escribe As New IO.StreamWriter(flujo) With {.AutoFlush = True, .NewLine = vbCrLf}
+                escribe.WriteLine("220 buzon")
+                Dim linea As String = lee.ReadLine()
+                While linea IsNot Nothing
+                    If linea.StartsWith("DATA", StringComparison.OrdinalIgnoreCase) Then
+                        escribe.WriteLine("354 datos")
+                        Do
+                            linea = lee.ReadLine()
+                        Loop Until linea Is Nothing OrElse linea = "."
+                        Recibido = True
+                        escribe.WriteLine("250 recibido")
+                    ElseIf linea.StartsWith("QUIT", StringComparison.OrdinalIgnoreCase) Then
+                        escribe.WriteLine("221 adios")
+                        Exit While
+                    Else
+                        escribe.WriteLine("250 ok")
+                    End If
+                    linea = lee.ReadLine()
+                End While
+            End Using
+            escucha.Stop()
+        End Sub
+    End Class
+
+    ' Solicitar Suspensión (motivo, "Sí" y contraseña) envía el aviso por correo a la lista de la
+    ' operación 7 y deja en seguimientolog el estado actual del pedido con el motivo.
+    <Fact>
+    Public Sub LiberacionSolicitaLaSuspensionDelPedido()
+        AbreEmpresaDemo()
+        SiembraEstado(9388, "EN VENTAS 9388", 10)
+        SiembraPedido(9386, 0, 9388)
+        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=1 WHERE CIDDOCUMENTO=@p0", 9386)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3 WHERE CIDDOCUMENTO=@p0", 9386)
+        Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=@p0", 9386)
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9386', 'Centro')")
+        SiembraEstado(9387, "V", 40)
+        Dim buzon As New BuzonSmtp()
+        Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+        Sql("INSERT INTO tbl00001tk (iduser, nombre, email, servsmtp, puerto, seguridad) VALUES (1, 'ADMINISTRADOR', 'ventas@demo.mx', '127.0.0.1', @p0, 0)", buzon.Puerto)
+        Sql("DELETE FROM tbl00002tk WHERE operacion=7")
+        Sql("INSERT INTO tbl00002tk (operacion, subopera, para_to) VALUES (7, 1, '1')")
+        Dim avisos As New List(Of String)
+        Dim t As Timer = Contesta("Desea suspender", DialogResult.Yes, avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9386"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Dim solicitar As Button = CType(Campo(frm, "BtnSolicitud"), Button)
+            Assert.True(solicitar.Enabled)
+            solicitar.Focus()
+            Pausa(0.3)
+            CType(Campo(frm, "CmbMotivo"), ComboBox).SelectedValue = 9387D
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+            Llama(frm, "BtnSolicitud_Click", frm, EventArgs.Empty)
+            Pausa(0.5)
+            Assert.True(buzon.Recibido)
+            Assert.Contains("Se ha solicitado la suspención del pedido", avisos)
+            Dim log As DataRow = Sql("SELECT estado, observacio FROM seguimientolog WHERE cfolio=@p0", 9386).Rows(0)
+            Assert.Equal({9388, 9387}, {CInt(log(0)), CInt(log(1))})
+        Finally
+            t.Stop()
+            frm.Close()
+            Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+            Sql("DELETE FROM tbl00002tk WHERE operacion=7")
+            BorraPedido(9386)
+            Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9386'")
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9387, 9388)")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LiberacionDeVentasCargaLosPedidosDelServidorSql()
         AbreEmpresaDemo()

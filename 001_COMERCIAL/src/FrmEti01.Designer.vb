@@ -724,7 +724,7 @@ Partial Class FrmEti01
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(2409, 1303)
+        Me.ClientSize = New System.Drawing.Size(2020, 1303)
         Me.Controls.Add(Me.lblDescripcion)
         Me.Controls.Add(Me.lblNombreCupon)
         Me.Controls.Add(Me.lblTipo)

@@ -491,13 +491,13 @@ Partial Public Class FrmRptIng22
                                     If dtmovimientos(g).Item("fecha_mov") Is DBNull.Value Then
                                         fechavalmov = ""
                                     Else
-                                        fechavalmov = CDate(dtmovimientos(g)("fecha_mov")).ToString("MM/dd/yyyy").Trim
+                                        fechavalmov = CDate(dtmovimientos(g)("fecha_mov")).ToString("dd/MM/yyyy").Trim
                                     End If
 
                                     If dtsubproductot(h).Item("fecha_doc") Is DBNull.Value Then
                                         fechavaldoc = ""
                                     Else
-                                        fechavaldoc = CDate(dtsubproductot(h).Item("fecha_doc")).ToString("MM/dd/yyyy")
+                                        fechavaldoc = CDate(dtsubproductot(h).Item("fecha_doc")).ToString("dd/MM/yyyy")
                                     End If
 
                                     uni = dtmovimientos(g)("unidades").ToString.Trim
@@ -714,9 +714,9 @@ Partial Public Class FrmRptIng22
 
                             resultado = ExcelObj.ExportarGridAExcel(dgvReporte, "Reporte Kárdex Global", "", "Fecha de impresión de Reporte:" + New String(" "c, 10) + FormatDateTime(Now, DateFormat.ShortDate), "")
 
-                            If resultado = 2 Then
+                            If resultado = ClsAutomatizacionOffice.ERROREXPORTAR Then
                                 MsgBox("Error al tratar de exportar a MS Excel", vbOKOnly)
-                            ElseIf resultado = 1 Then
+                            ElseIf resultado = ClsAutomatizacionOffice.NOHAYEXCEL Then
                                 MsgBox("Esta computadora no tiene instalado MS Excel", vbOKOnly)
                             End If
                         Else

@@ -91,7 +91,7 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             Dim reporte As DataGridView = CType(Campo(frm, "dgvReporte"), DataGridView)
             Assert.Equal(1, reporte.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-            Assert.Equal("01/15/2030", reporte.Rows(0).Cells(1).Value)
+            Assert.Equal(New Date(2030, 1, 15), reporte.Rows(0).Cells(1).Value)
             Assert.Equal("Abierta", reporte.Rows(0).Cells(6).Value)
             Assert.Equal("Activa", reporte.Rows(0).Cells(7).Value)
         End Using
@@ -169,15 +169,14 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             Dim datos As DataTable = CType(Campo(frm, "DtsReportes"), DataSet).Tables("Data")
             Dim renglon As DataRow = datos.Rows.Cast(Of DataRow).Single()
-            Assert.Equal("PT001", renglon(0).ToString)
-            Assert.Equal("40% de 5", renglon(4).ToString)
+            Assert.Equal({"9104->OP", "PT001", "40% de 5", "ABIERTA/ACTIVA"}, {renglon("ordpro"), renglon("codigo"), renglon("avance"), renglon("estatus")})
         End Using
                     End Sub)
         Sql("DELETE FROM procesos WHERE clave=@p0", "PLN28")
         BorraOrden(9104)
     End Sub
 
-    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1,
+    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1 (búsquedas F3),
     ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar.
     <Fact>
     Public Sub OrdenDeProduccionManualDivididaSeGuarda()
@@ -200,11 +199,17 @@ Public Class PlaneacionTests
             CType(Campo(frm, "TxtCodigo"), TextBox).Text = "C001"
             ' transacciomovi.fechaprod va como dd/MM/yyyy y el sustituto lee MDY: un día <= 12 pasa.
             CType(Campo(frm, "dtpFechaPed"), DateTimePicker).Value = New Date(2030, 1, 2)
+            Assert.True(CType(Campo(frm, "btnDivProd"), Button).Enabled)
             Dim grid As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
-            grid.CurrentCell = grid(0, 0)
-            grid(0, 0).Value = "PT001"
-            Llama(frm, "obtenerPrd")
-            grid(2, 0).Value = "1"
+            ' el producto y el almacén de la partida se eligen en la búsqueda F3 de su celda
+            For Each celda In {Tuple.Create(0, "PT001"), Tuple.Create(2, "1")}
+                grid.CurrentCell = grid(celda.Item1, 0)
+                Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(celda.Item1, 0))
+                Using b As Timer = EligeEnBusqueda(celda.Item2, avisos)
+                    Llama(frm, "desplegarVentana", "")
+                End Using
+                Assert.Equal(celda.Item2, CStr(grid(celda.Item1, 0).Value))
+            Next
             Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(3, 0))
             grid(3, 0).Value = "10.00"
             Llama(frm, "DgvPedidos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
@@ -264,7 +269,7 @@ Public Class PlaneacionTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9550")
     End Sub
 
-    ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo, marcar la partida de PT001 de los
+    ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo, marcar con un clic la partida de PT001 de los
     ' pedidos 9628 (3 piezas) y 9629 (4): una fila agrupada de 7 con su componente; Aceptar los
     ' agrupa en la orden 9628 (movdestino de sus renglones del plan).
     <Fact>
@@ -290,7 +295,9 @@ Public Class PlaneacionTests
             For Each folio As String In {"9628", "9629"}
                 pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio).Cells(0)
                 Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
+                ' el clic del usuario: la casilla se marca sola y luego llega el CellClick de la rejilla
                 detalles.Rows(0).Cells("Agregar").Value = True
+                Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, 0))
             Next
             Dim agrupado As DataGridView = CType(Campo(frm, "dgvAgrupado"), DataGridView)
             Dim componentes As DataGridView = CType(Campo(frm, "dgvComponentes"), DataGridView)
@@ -403,5 +410,84 @@ Public Class PlaneacionTests
         End Using
         Sql("DELETE FROM tblgextras WHERE codgtoext='SRV9600'")
         BorraOrden(9600)
+    End Sub
+
+    ' Trabajo: consulta de lotes de producción (FrmGen03): código PT001 y Tab; luego un lote específico.
+    <Fact>
+    Public Sub ConsultaDeLotesMuestraLasExistenciasPorLote()
+        AbreEmpresaDemo()
+        BorraLotes()
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CFOLIO, CFECHA, CRAZONSOCIAL, CCANCELADO) VALUES (9660, 32, 1, 9660, @p0, 'ENTRADA LOTES', 0)", New Date(2030, 1, 10))
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES, CIDALMACEN, CAFECTAEXISTENCIA, CTEXTOEXTRA2, CMOVTOOCULTO) VALUES (9660, 9660, 1, 12, 1, 1, '9660-1', 0), (9661, 9660, 1, 8, 1, 1, '9660-2', 0)")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmGen03
+            frm.Show()
+            Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker)
+            Dim grid As DataGridView = CType(Campo(frm, "GrdLotesP"), DataGridView)
+            CType(Campo(frm, "txtCodigoP"), TextBox).Text = "PT001"
+            Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
+            Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count > 0)
+            Assert.Equal({"9660-1", "9660-2"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).ToArray)
+            Assert.Equal("20.000", CType(Campo(frm, "txtELote"), TextBox).Text)
+            CType(Campo(frm, "txtLote"), TextBox).Text = "9660-2"
+            Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
+            Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count = 1)
+            Assert.Equal("8.000", CType(Campo(frm, "txtELote"), TextBox).Text)
+            Assert.Empty(avisos)
+        End Using
+        BorraLotes()
+    End Sub
+
+    Private Shared Sub BorraLotes()
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9660, 9661)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9660")
+    End Sub
+
+    ' Trabajo: pizarrón electrónico (FrmPln03) con el ciclo "P9700" (lunes a viernes, 3 turnos) y la
+    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga, y Agregar y
+    ' Quitar alargan y acortan la orden un turno (su fin se recalcula desde su inicio).
+    <Fact>
+    Public Sub PizarronAlargaYAcortaLaOrdenUnTurno()
+        AbreEmpresaDemo()
+        BorraPizarron()
+        Sql("INSERT INTO tblturnos (nombregrup, diacomplet, turnodiari, horaini, diaadi, turnoadi) VALUES ('P9700', 5, 3, '06:00', 0, 0)")
+        Dim idturno As Integer = CInt(Sql("SELECT idturno FROM tblturnos WHERE nombregrup='P9700'")(0)(0))
+        Sql("INSERT INTO maquinas (clave, nombre, estado) VALUES ('MQ97', 'INYECTORA 97', 1)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, codigo_m, integrador, estado) VALUES (9700, 'MD97', 'MOLDE 97', 'MD97', 0, 1)")
+        Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq, l_ensamble, activa, ftrabajo) VALUES (1, 9700, 'MQ97', 0, 1, 1)")
+        Sql("INSERT INTO procesos (clave, nombre) VALUES ('PR97', 'INYECCION')")
+        Sql("INSERT INTO transacciodocto (concep, folio, fecha, sistemorig) VALUES ('OP', 9700, '07/01/2030', 'LORLEREL')")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, proceso, maquina, molde, finicial, tinicial, ffinal, tfinal, turno_ex, bnolaboral, producir, pxhora, durhoras, cancel_vir, bcierrecos, ent_prod) " &
+            "VALUES ('0', 'PT001', 1, 1, 9700, '', 'OP', '', 'S1', 'PR97', 'MQ97', 'MD97', '07/01/2030', 1, '08/01/2030', 3, 0, 0, 100, 10, 48, 0, 0, 0)")
+        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")(0)(0))
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmPln03
+            frm.Show()
+            Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker)
+            Dim mapa As DataGridView = CType(Campo(frm, "DgvMapa"), DataGridView)
+            Espera(Function() Not bw.IsBusy AndAlso mapa.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(1).Value) = "MQ97"))
+            Assert.Empty(avisos)
+            CType(Campo(frm, "CmbTurno"), ComboBox).SelectedValue = idturno
+            Dim fin = Function() Sql("SELECT ffinal, tfinal FROM planea_produccion WHERE ident=@p0", ident).Rows(0)
+            frm.GetType().GetField("sOrden", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, "9700-" & ident)
+            Llama(frm, "mnuNuevo_Click", frm, EventArgs.Empty)
+            Assert.Equal({"09/01/2030", "1"}, {CStr(fin()(0)), CDec(fin()(1)).ToString("0")})
+            Llama(frm, "mnuEliminar_Click", frm, EventArgs.Empty)
+            Assert.Equal({"08/01/2030", "3"}, {CStr(fin()(0)), CDec(fin()(1)).ToString("0")})
+            Assert.Empty(avisos)
+        End Using
+                    End Sub)
+        BorraPizarron()
+    End Sub
+
+    Private Shared Sub BorraPizarron()
+        Sql("DELETE FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")
+        Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio=9700")
+        Sql("DELETE FROM tblturnos WHERE nombregrup='P9700'")
+        Sql("DELETE FROM maquinas WHERE clave='MQ97'")
+        Sql("DELETE FROM moldes WHERE id_molde=9700")
+        Sql("DELETE FROM moldes_maquina WHERE cve_molde=9700")
+        Sql("DELETE FROM procesos WHERE clave='PR97'")
     End Sub
 End Class

@@ -78,7 +78,7 @@ Partial Public Class FrmCmp02
                         If factorConvertir > 0 Then
                             existenciasActual = CDbl(existenciasActual) / factorConvertir
                         End If
-                        dgvResumen.Rows.Add(row.Cells(nICOLUMNMATERIASPRIMASNUMEROPASTA).Value.ToString(), row.Cells(nICOLUMNMATERIASPRIMASNOMBRE).Value.ToString(), FormatNumber(cantidadNecesaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(cantidadNecesariaUnitaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(existenciasActual, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(minimo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(maximo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(enTransito, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(Necesario, OdbConnection.iDecimalesUnidades, 0, 0, 0), False)
+                        dgvResumen.Rows.Add(row.Cells(nICOLUMNMATERIASPRIMASNUMEROPASTA).Value.ToString(), row.Cells(nICOLUMNMATERIASPRIMASNOMBRE).Value.ToString(), FormatNumber(cantidadNecesaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(cantidadNecesariaUnitaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(existenciasActual, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(maximo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(minimo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(enTransito, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(Necesario, OdbConnection.iDecimalesUnidades, 0, 0, 0), False)
                         'sustituciones multiples
                         Dim idocsSinst As DataTable
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -108,7 +108,7 @@ Partial Public Class FrmCmp02
                                 maximo = "0"
                             End If
 
-                            dgvResumen.Rows.Add(idocsSinst(i)(0), idocsSinst(i)(1), FormatNumber(cantidadNecesaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(cantidadNecesariaUnitaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(existenciaFisica, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(minimo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(maximo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(enTransito, OdbConnection.iDecimalesUnidades, 0, 0, 0))
+                            dgvResumen.Rows.Add(idocsSinst(i)(0), idocsSinst(i)(1), FormatNumber(cantidadNecesaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(cantidadNecesariaUnitaria, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(existenciaFisica, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(maximo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(minimo, OdbConnection.iDecimalesUnidades, 0, 0, 0), FormatNumber(enTransito, OdbConnection.iDecimalesUnidades, 0, 0, 0))
                         Next
                     End If
                 End If

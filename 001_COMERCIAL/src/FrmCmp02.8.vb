@@ -13,7 +13,7 @@ Partial Public Class FrmCmp02
                 If Fila.Cells.Item(Cselec.Index).Value Then
                     If Fila.Cells.Item(cSugerido.Index).Value <> Nothing Or Fila.Cells.Item(cSugerido.Index).Value <> "" Then
                         If CDbl(Fila.Cells.Item(cSugerido.Index).Value) > 0 Then
-                            Dim sCodProducto As String = Fila.Cells.Item("ccodigoproducto").Value.ToString.Trim
+                            Dim sCodProducto As String = Fila.Cells.Item("Codigo").Value.ToString.Trim
                             Dim dtPrecios As DataTable
                             ' Both schemas alias their columns to ccodigoc01 and Cprecioc01, so
                             ' the loop below reads the same names whichever system is active.
@@ -38,8 +38,8 @@ Partial Public Class FrmCmp02
                                     ' with the full suggested quantity.
                                     Dim DatosComp As New ClsCompMRP
                                     DatosComp.sCodPro_CompMRP = dtPrecios(I).Item("ccodigoc01").ToString.Trim
-                                    DatosComp.sCodigo_CompMRP = Fila.Cells.Item("Codigo1").Value.ToString.Trim
-                                    DatosComp.sDescrip_CompMrp = Fila.Cells.Item("Descripcion").Value.ToString.Trim
+                                    DatosComp.sCodigo_CompMRP = Fila.Cells.Item("Codigo").Value.ToString.Trim
+                                    DatosComp.sDescrip_CompMrp = Fila.Cells.Item("Materia").Value.ToString.Trim
                                     DatosComp.dCantidad_CompMRP = Fila.Cells.Item(cSugerido.Index).Value
                                     DatosComp.sAlta_CompMRP = "SI"
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then

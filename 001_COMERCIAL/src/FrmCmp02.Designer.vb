@@ -229,7 +229,7 @@ Partial Class FrmCmp02
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.lblMensajes)
-        Me.pnlMsg.Location = New System.Drawing.Point(428, 86)
+        Me.pnlMsg.Location = New System.Drawing.Point(3, 455)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(622, 25)
         Me.pnlMsg.TabIndex = 11
@@ -238,7 +238,7 @@ Partial Class FrmCmp02
         '
         Me.picMensajes.BackColor = System.Drawing.Color.Transparent
         Me.picMensajes.Image = My.Resources.Resources.Info
-        Me.picMensajes.Location = New System.Drawing.Point(-332, 16)
+        Me.picMensajes.Location = New System.Drawing.Point(5, 3)
         Me.picMensajes.Name = "picMensajes"
         Me.picMensajes.Size = New System.Drawing.Size(24, 20)
         Me.picMensajes.TabIndex = 9
@@ -250,7 +250,7 @@ Partial Class FrmCmp02
         Me.lblMensajes.BackColor = System.Drawing.Color.Transparent
         Me.lblMensajes.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMensajes.ForeColor = System.Drawing.Color.FromArgb(CType(CType(44, Byte), Integer), CType(CType(51, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.lblMensajes.Location = New System.Drawing.Point(-314, 21)
+        Me.lblMensajes.Location = New System.Drawing.Point(35, 5)
         Me.lblMensajes.Name = "lblMensajes"
         Me.lblMensajes.Size = New System.Drawing.Size(14, 16)
         Me.lblMensajes.TabIndex = 7
@@ -264,15 +264,15 @@ Partial Class FrmCmp02
         Me.pnlFecha.Controls.Add(Me.Label1)
         Me.pnlFecha.Controls.Add(Me.dtp1)
         Me.pnlFecha.Controls.Add(Me.Label9)
-        Me.pnlFecha.Location = New System.Drawing.Point(1489, 221)
+        Me.pnlFecha.Location = New System.Drawing.Point(3, 265)
         Me.pnlFecha.Name = "pnlFecha"
-        Me.pnlFecha.Size = New System.Drawing.Size(761, 80)
+        Me.pnlFecha.Size = New System.Drawing.Size(509, 80)
         Me.pnlFecha.TabIndex = 13
         '
         'dtp2
         '
         Me.dtp2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtp2.Location = New System.Drawing.Point(888, 30)
+        Me.dtp2.Location = New System.Drawing.Point(120, 43)
         Me.dtp2.Name = "dtp2"
         Me.dtp2.Size = New System.Drawing.Size(305, 22)
         Me.dtp2.TabIndex = 23
@@ -281,16 +281,16 @@ Partial Class FrmCmp02
         '
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
         Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label1.Location = New System.Drawing.Point(582, 30)
+        Me.Label1.Location = New System.Drawing.Point(10, 45)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(143, 20)
+        Me.Label1.Size = New System.Drawing.Size(100, 20)
         Me.Label1.TabIndex = 23
         Me.Label1.Text = "Fecha final:"
         '
         'dtp1
         '
         Me.dtp1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtp1.Location = New System.Drawing.Point(227, 4)
+        Me.dtp1.Location = New System.Drawing.Point(120, 8)
         Me.dtp1.Name = "dtp1"
         Me.dtp1.Size = New System.Drawing.Size(306, 22)
         Me.dtp1.TabIndex = 21
@@ -299,9 +299,9 @@ Partial Class FrmCmp02
         '
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
         Me.Label9.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label9.Location = New System.Drawing.Point(-81, 29)
+        Me.Label9.Location = New System.Drawing.Point(10, 10)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(303, 20)
+        Me.Label9.Size = New System.Drawing.Size(100, 20)
         Me.Label9.TabIndex = 0
         Me.Label9.Text = "Fecha inicial:"
         '
@@ -309,7 +309,7 @@ Partial Class FrmCmp02
         '
         Me.cbProcesos.DisplayMember = "Nombre"
         Me.cbProcesos.FormattingEnabled = True
-        Me.cbProcesos.Location = New System.Drawing.Point(640, 58)
+        Me.cbProcesos.Location = New System.Drawing.Point(110, 47)
         Me.cbProcesos.Name = "cbProcesos"
         Me.cbProcesos.Size = New System.Drawing.Size(306, 21)
         Me.cbProcesos.TabIndex = 29
@@ -605,7 +605,7 @@ Partial Class FrmCmp02
         Me.Label4.BackColor = System.Drawing.Color.Transparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.Color.SteelBlue
-        Me.Label4.Location = New System.Drawing.Point(-51, 3)
+        Me.Label4.Location = New System.Drawing.Point(5, 1)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(166, 16)
         Me.Label4.TabIndex = 3
@@ -618,15 +618,15 @@ Partial Class FrmCmp02
         Me.Panel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel6.Controls.Add(Me.rdbFolio)
-        Me.Panel6.Location = New System.Drawing.Point(-26, 108)
+        Me.Panel6.Location = New System.Drawing.Point(3, 80)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(512, 114)
+        Me.Panel6.Size = New System.Drawing.Size(500, 40)
         Me.Panel6.TabIndex = 33
         '
         'rdbFolio
         '
         Me.rdbFolio.BackColor = System.Drawing.Color.Transparent
-        Me.rdbFolio.Location = New System.Drawing.Point(111, 14)
+        Me.rdbFolio.Location = New System.Drawing.Point(10, 8)
         Me.rdbFolio.Name = "rdbFolio"
         Me.rdbFolio.Size = New System.Drawing.Size(363, 22)
         Me.rdbFolio.TabIndex = 0
@@ -648,7 +648,7 @@ Partial Class FrmCmp02
         Me.pnlFolio.Controls.Add(Me.Panel5)
         Me.pnlFolio.Controls.Add(Me.txtFolio)
         Me.pnlFolio.Enabled = False
-        Me.pnlFolio.Location = New System.Drawing.Point(-33, 192)
+        Me.pnlFolio.Location = New System.Drawing.Point(3, 170)
         Me.pnlFolio.Name = "pnlFolio"
         Me.pnlFolio.Size = New System.Drawing.Size(509, 91)
         Me.pnlFolio.TabIndex = 7
@@ -704,7 +704,7 @@ Partial Class FrmCmp02
         'Label16
         '
         Me.Label16.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label16.Location = New System.Drawing.Point(-95, 70)
+        Me.Label16.Location = New System.Drawing.Point(14, 72)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(104, 22)
         Me.Label16.TabIndex = 29
@@ -713,7 +713,7 @@ Partial Class FrmCmp02
         'dtpFechaEnt
         '
         Me.dtpFechaEnt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaEnt.Location = New System.Drawing.Point(-86, 92)
+        Me.dtpFechaEnt.Location = New System.Drawing.Point(110, 70)
         Me.dtpFechaEnt.Name = "dtpFechaEnt"
         Me.dtpFechaEnt.Size = New System.Drawing.Size(154, 22)
         Me.dtpFechaEnt.TabIndex = 34
@@ -722,7 +722,7 @@ Partial Class FrmCmp02
         '
         Me.Label10.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Label10.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label10.Location = New System.Drawing.Point(-175, 16)
+        Me.Label10.Location = New System.Drawing.Point(14, 18)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(87, 20)
         Me.Label10.TabIndex = 32
@@ -754,16 +754,16 @@ Partial Class FrmCmp02
         Me.Panel4.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel4.Controls.Add(Me.rdbFecha)
-        Me.Panel4.Location = New System.Drawing.Point(-1919, -71)
+        Me.Panel4.Location = New System.Drawing.Point(3, 125)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(554, 130)
+        Me.Panel4.Size = New System.Drawing.Size(500, 40)
         Me.Panel4.TabIndex = 10
         '
         'rdbFecha
         '
         Me.rdbFecha.BackColor = System.Drawing.Color.Transparent
         Me.rdbFecha.Checked = True
-        Me.rdbFecha.Location = New System.Drawing.Point(138, 16)
+        Me.rdbFecha.Location = New System.Drawing.Point(10, 8)
         Me.rdbFecha.Name = "rdbFecha"
         Me.rdbFecha.Size = New System.Drawing.Size(292, 22)
         Me.rdbFecha.TabIndex = 126
@@ -806,9 +806,9 @@ Partial Class FrmCmp02
         Me.Panel8.Controls.Add(Me.Label3)
         Me.Panel8.Controls.Add(Me.cbSelectTodos)
         Me.Panel8.Controls.Add(Me.cbProcesos)
-        Me.Panel8.Location = New System.Drawing.Point(-1401, 359)
+        Me.Panel8.Location = New System.Drawing.Point(3, 350)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(1011, 99)
+        Me.Panel8.Size = New System.Drawing.Size(509, 99)
         Me.Panel8.TabIndex = 39
         '
         'Label5
@@ -816,7 +816,7 @@ Partial Class FrmCmp02
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label5.Location = New System.Drawing.Point(51, 209)
+        Me.Label5.Location = New System.Drawing.Point(10, 15)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(57, 13)
         Me.Label5.TabIndex = 33
@@ -826,7 +826,7 @@ Partial Class FrmCmp02
         '
         Me.cmbAlmacen.DisplayMember = "cnombrea01"
         Me.cmbAlmacen.FormattingEnabled = True
-        Me.cmbAlmacen.Location = New System.Drawing.Point(641, 206)
+        Me.cmbAlmacen.Location = New System.Drawing.Point(110, 12)
         Me.cmbAlmacen.Name = "cmbAlmacen"
         Me.cmbAlmacen.Size = New System.Drawing.Size(304, 21)
         Me.cmbAlmacen.TabIndex = 38
@@ -837,7 +837,7 @@ Partial Class FrmCmp02
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label3.Location = New System.Drawing.Point(0, 63)
+        Me.Label3.Location = New System.Drawing.Point(10, 50)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(56, 13)
         Me.Label3.TabIndex = 30
@@ -1039,7 +1039,6 @@ Partial Class FrmCmp02
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1930, 1022)
-        Me.Controls.Add(Me.Panel7)
         Me.Controls.Add(Me.Panel8)
         Me.Controls.Add(Me.dgvResumen)
         Me.Controls.Add(Me.dgvMateriasPrimas)
@@ -1052,6 +1051,7 @@ Partial Class FrmCmp02
         Me.Controls.Add(Me.pnlMsg)
         Me.Controls.Add(Me.tstMenu)
         Me.Controls.Add(Me.Panel11)
+        Me.Controls.Add(Me.Panel7)
         Me.Name = "FrmCmp02"
         Me.Text = "FRM_MRP"
         Me.tstMenu.ResumeLayout(False)

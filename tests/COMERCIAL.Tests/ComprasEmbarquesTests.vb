@@ -392,7 +392,7 @@ Public Class ComprasEmbarquesTests
                 Assert.Equal(20.0, CDbl(r.Cells("Cantidad").Value))
                 Assert.Equal(5.0, CDbl(r.Cells("cConsumidos").Value))
                 Assert.Equal(0.0, CDbl(r.Cells("cExisten").Value))
-                Assert.Equal({10.0, 100.0}, {CDbl(r.Cells("cMaximo").Value), CDbl(r.Cells("cMinimos").Value)})
+                Assert.Equal({100.0, 10.0}, {CDbl(r.Cells("cMaximo").Value), CDbl(r.Cells("cMinimos").Value)})
                 Assert.Equal(Math.Max(0, 20 - transito), CDbl(r.Cells("cSugerido").Value))
 
                 Llama(frm, "tstExcel_Click", frm, EventArgs.Empty)

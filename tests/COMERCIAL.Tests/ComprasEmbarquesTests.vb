@@ -404,8 +404,21 @@ Public Class ComprasEmbarquesTests
                     Assert.Contains("MP001", celdas)
                 End Using
                 IO.File.Delete(libro)
+
+                ' Crear Orden: la materia prima escogida pasa a la órden de compra con su proveedor.
+                Sql("INSERT INTO admPreciosCompra (CIDPRODUCTO, CIDPROVEEDOR, CPRECIOCOMPRA) VALUES (2, 2, @p0)", 12.75)
+                OdbConnection.lDatosComp.Clear()
+                r.Cells("Cselec").Value = True
+                r.Cells("cSugerido").Value = "5.00"   ' la cantidad se puede corregir antes
+                Llama(frm, "tstImprimir_Click", frm, EventArgs.Empty)
+                Assert.Empty(avisos)
+                Dim partida As ClsCompMRP = OdbConnection.lDatosComp.Single()
+                Assert.Equal({"P001", "MP001"}, {partida.sCodPro_CompMRP, partida.sCodigo_CompMRP})
+                Assert.Equal(5.0, partida.dCantidad_CompMRP)
             End Using
         Finally
+            Sql("DELETE FROM admPreciosCompra WHERE CIDPRODUCTO=2 AND CIDPROVEEDOR=2")
+            OdbConnection.lDatosComp.Clear()
             BorraOrdenMrp(anterior)
         End Try
     End Sub

@@ -44,13 +44,13 @@ Public Class FrmCos14
                                     End If
                                     costo = 0
                                 End If
-                                comparar = DgvGastos.Item(5, i).Value()
+                                comparar = DgvGastos.Item(1, i).Value()
                             Else
                                 Dim costo2 As Double
                                 If DgvGastos.Item(3, i).Value() = "" Then
                                     costo2 = 0
                                 Else
-                                    costo2 = DgvGastos.Item(5, i).Value()
+                                    costo2 = DgvGastos.Item(3, i).Value()
                                 End If
                                 costo = costo + costo2
                             End If
@@ -63,13 +63,13 @@ Public Class FrmCos14
                         Exit Sub
                     End If
 
-                    'For para verificar que los pendientes esten llenos para que se pueda guardar los datos
-
+                    ' Each new centre line (idAsig "0") is stored with its centre's share, the
+                    ' percentage of the parent row above it.
+                    Dim porcentaje As Double = 0
                     For i = 0 To DgvGastos.Rows.Count - 1
-                        If DgvGastos.Item(6, i).Value() <> "" Then
-                            If DgvGastos.Item(4, i).Value() = 0 Then
-                            Else
-                            End If
+                        If DgvGastos.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue Then porcentaje = DgvGastos.Item(3, i).Value()
+                        If DgvGastos.Item(5, i).Value() = "0" Then
+                            ClsFuncionesTK.ConsultaParametros("INSERT INTO tblAsignaGto (idcentro, idgasto, porcentaje) VALUES (@p0, @p1, @p2)", CInt(DgvGastos.Item(4, i).Value()), iIdGasto, porcentaje)
                         End If
                     Next
 
@@ -255,6 +255,8 @@ Public Class FrmCos14
             GCampo3 = cmp3
             Gtabla = tbl
             GCondicion = cond
+            ' The search runs its query, as BuscaF3 has it do.
+            FrmGen002_Busquedas.cargaMiDT = cFND_noCargaMiDT
             f.Left = pos.X
             ' Below screen y 512 the window opens only 16 px under the cell; higher up it opens 50
             ' px under.
@@ -324,7 +326,7 @@ Public Class FrmCos14
             Dim cantCarac As Integer = 14
             Dim cantCaracDec As Integer = 2
 
-            If DgvGastos.CurrentCell.ColumnIndex = 4 Then
+            If DgvGastos.CurrentCell.ColumnIndex = 3 Then
                 If Char.IsDigit(letra) Or letra = ChrW(Keys.Back) Or letra = "." Then
                     If letra <> ChrW(Keys.Back) Then
                         ' textGrid holds the characters accepted so far, not the cell text, and is
@@ -376,12 +378,12 @@ Public Class FrmCos14
 
     Private Sub DgvGastos_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DgvGastos.CellEndEdit
         Try
-            If DgvGastos.CurrentCell.ColumnIndex = 5 Then
+            If DgvGastos.CurrentCell.ColumnIndex = 3 Then
                 If DgvGastos.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.LightBlue Then
                     Dim centroCosto As Double
                     For i = 0 To DgvGastos.Rows.Count - 1
                         If DgvGastos.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue Then
-                            centroCosto += DgvGastos.Item(6, i).Value()
+                            centroCosto += DgvGastos.Item(3, i).Value()
                         End If
                     Next
                     ' txtTotal is the total over parent rows. Above 100 it is reset to 0 rather
@@ -395,12 +397,12 @@ Public Class FrmCos14
                 Else
                     Dim comparar As String = DgvGastos.Item(2, e.RowIndex).Value()
                     Dim centroCosto As Double = 0
-                    For i = 0 To DgvGastos.Rows.Count - 3
+                    For i = 0 To DgvGastos.Rows.Count - 2
                         ' Sums the percentages of rows sharing the edited row's parent code in
-                        ' column 2. The last two rows are left out of the sum.
+                        ' column 2. The trailing blank row is left out of the sum.
                         If DgvGastos.Item(2, i).Value = comparar And DgvGastos.Rows(i).DefaultCellStyle.BackColor <> Color.LightBlue Then
-                            If DgvGastos.Item(4, i).Value() <> "" Then
-                                centroCosto += DgvGastos.Item(5, i).Value()
+                            If CStr(DgvGastos.Item(4, i).Value()) <> "" Then
+                                centroCosto += DgvGastos.Item(3, i).Value()
                             End If
                         End If
                     Next
@@ -448,7 +450,7 @@ Public Class FrmCos14
     End Sub
     Private Sub llenarGrid()
         Dim dts As DataTable
-        dts = iCLSdevuelveDts.DevuelveDTS("CC.codconcep,CC.nomconcep,PR.nombre,AC.Porcentaje,CC.idconcepto,AC.idasigna", "tblAsignaGto AC inner join tblConcepgastostks CC on AC.idcentro=CC.idconcepto inner join procesos PR on CC.idproceso=PR.id_pross", "where AC.idgasto=" & iIdGasto, 0).Tables(0)
+        dts = iCLSdevuelveDts.DevuelveDTS("CC.codconcep,CC.nomconcep,PR.nombre,AC.Porcentaje,CC.idconcepto,AC.idasigna", "tblAsignaGto AC inner join tblConcepGastosPrinovio CC on AC.idcentro=CC.idconcepto inner join procesos PR on CC.idproceso=PR.id_pross", "where AC.idgasto=" & iIdGasto, 0).Tables(0)
         DgvGastos.Rows.Clear()
         txtTotal.Text = 0
         For i = 0 To dts.Rows.Count - 1

@@ -432,15 +432,15 @@ Public Class CostosTests
     End Sub
 
     ' Trabajo (FrmCos14): F3 del gasto G9760 trae su asignación guardada (centro CC9760 al 100%);
-    ' Eliminar borra todas las asignaciones del gasto. Guardar no escribe nada (su ciclo está vacío).
+    ' Eliminar borra todas las asignaciones del gasto.
     <Fact>
     Public Sub AsignacionDeGastoSeConsultaYSeElimina()
         AbreEmpresaDemo()
         BorraAsignacion()
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9760, 'C9760', 'PROCESO 9760')")
         Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, tipogasto, tipo) VALUES ('G9760', 'LUZ 9760', 'GIF', 'F')")
-        Sql("INSERT INTO tblConcepgastostks (codconcep, nomconcep, idproceso) VALUES ('CC9760', 'CENTRO 9760', 9760)")
-        Sql("INSERT INTO tblAsignaGto (idcentro, idgasto, porcentaje) SELECT c.idconcepto, g.idgtoext, 100 FROM tblConcepgastostks c, tblgextras g WHERE c.codconcep = 'CC9760' AND g.codgtoext = 'G9760'")
+        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) VALUES ('CC9760', 'CENTRO 9760', 9760, 1, 0, 0)")
+        Sql("INSERT INTO tblAsignaGto (idcentro, idgasto, porcentaje) SELECT c.idconcepto, g.idgtoext, 100 FROM tblConcepGastosPrinovio c, tblgextras g WHERE c.codconcep = 'CC9760' AND g.codgtoext = 'G9760'")
         Dim avisos As New List(Of String)
         Using t As Timer = EligeEnBusqueda("G9760", avisos), t2 As Timer = ContestaSi(avisos), t3 As Timer = CierraAvisos(avisos), frm As New FrmCos14
             frm.Show()
@@ -460,10 +460,52 @@ Public Class CostosTests
     End Sub
 
     Private Shared Sub BorraAsignacion()
-        Sql("DELETE FROM tblAsignaGto WHERE idgasto IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = 'G9760')")
-        Sql("DELETE FROM tblConcepgastostks WHERE codconcep = 'CC9760'")
-        Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9760'")
-        Sql("DELETE FROM procesos WHERE id_pross = 9760")
+        Sql("DELETE FROM tblAsignaGto WHERE idgasto IN (SELECT idgtoext FROM tblgextras WHERE codgtoext IN ('G9760', 'G9761'))")
+        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep IN ('CC9760', 'CC9761')")
+        Sql("DELETE FROM tblgextras WHERE codgtoext IN ('G9760', 'G9761')")
+        Sql("DELETE FROM procesos WHERE id_pross IN (9760, 9761)")
+    End Sub
+
+    ' Trabajo (FrmCos14): F3 del gasto G9761, F3 del centro CC9761 en el grid (renglón del centro y
+    ' de su proceso), porcentajes y Guardar. Con 60 % el reparto se rechaza; con 100 % queda un
+    ' renglón en tblAsignaGto y la pantalla lo vuelve a leer.
+    <Fact>
+    Public Sub AsignacionDeGastoSeGuarda()
+        AbreEmpresaDemo()
+        BorraAsignacion()
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9761, 'C9761', 'PROCESO 9761')")
+        Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, tipogasto, tipo) VALUES ('G9761', 'RENTA 9761', 'GIF', 'F')")
+        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) VALUES ('CC9761', 'CENTRO 9761', 9761, 1, 0, 0)")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos14
+            frm.Show()
+            Using b As Timer = EligeEnBusqueda("G9761", avisos)
+                frm.bttnCodigo.PerformClick()
+            End Using
+            Dim grid As DataGridView = frm.DgvGastos
+            grid.CurrentCell = grid.Item(0, 0)
+            Using b As Timer = EligeEnBusqueda("CC9761", avisos)
+                Llama(frm, "btnGrid_Click", frm.btnGrid, EventArgs.Empty)
+            End Using
+            Assert.Equal("PROCESO 9761", Trim(CStr(grid.Item(0, 1).Value)).TrimStart("»"c, " "c))
+            For Each fila_valor In {({0, "60"}), ({1, "100"})}
+                grid.CurrentCell = grid.Item(3, CInt(fila_valor(0)))
+                grid.CurrentCell.Value = fila_valor(1)
+                Llama(frm, "DgvGastos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, CInt(fila_valor(0))))
+            Next
+            Assert.Equal("100", frm.txtTotalCc.Text)
+            frm.tstAnalizar.PerformClick()
+            grid.CurrentCell = grid.Item(3, 0)
+            grid.CurrentCell.Value = "100"
+            Llama(frm, "DgvGastos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
+            frm.tstAnalizar.PerformClick()
+            Assert.Equal("CC9761", grid.Item(0, 0).Value)
+        End Using
+        Assert.Equal({"La distribución del porcentaje de los centros de costos debe de ser 100%", "La transacción se realizo de forma correcta"}, avisos)
+        Dim dt As DataTable = Sql("SELECT a.porcentaje FROM tblAsignaGto a INNER JOIN tblgextras g ON a.idgasto = g.idgtoext INNER JOIN tblConcepGastosPrinovio c ON a.idcentro = c.idconcepto WHERE g.codgtoext = 'G9761' AND c.codconcep = 'CC9761'")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(100D, CDec(dt.Rows(0)(0)))
+        BorraAsignacion()
     End Sub
 
     ' Trabajo (FrmCos12): la captura de costos iniciales lista MP9750 bajo su valor de clasificación

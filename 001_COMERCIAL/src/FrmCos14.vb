@@ -318,6 +318,8 @@ Public Class FrmCos14
         ' otherwise each edit would attach one more copy of Valid.
         RemoveHandler e.Control.KeyPress, AddressOf Valid
         AddHandler e.Control.KeyPress, AddressOf Valid
+        ' Each edit starts with no characters accepted yet.
+        textGrid = ""
     End Sub
 
     Private Sub Valid(ByVal sender As Object, ByVal e As KeyPressEventArgs)
@@ -329,8 +331,8 @@ Public Class FrmCos14
             If DgvGastos.CurrentCell.ColumnIndex = 3 Then
                 If Char.IsDigit(letra) Or letra = ChrW(Keys.Back) Or letra = "." Then
                     If letra <> ChrW(Keys.Back) Then
-                        ' textGrid holds the characters accepted so far, not the cell text, and is
-                        ' cleared only on load. Once it has a point, at most 2 digits may follow,
+                        ' textGrid holds the characters accepted so far in this edit, not the cell
+                        ' text. Once it has a point, at most 2 digits may follow,
                         ' so "12.34" rejects any further digit. Without a point, keys are accepted
                         ' while it is at most 16 long.
                         If textGrid.Contains(".") Then 'rebizamos si hay decimales para poner el limite 
@@ -383,7 +385,7 @@ Public Class FrmCos14
                     Dim centroCosto As Double
                     For i = 0 To DgvGastos.Rows.Count - 1
                         If DgvGastos.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue Then
-                            centroCosto += DgvGastos.Item(3, i).Value()
+                            centroCosto += Val(DgvGastos.Item(3, i).Value())
                         End If
                     Next
                     ' txtTotal is the total over parent rows. Above 100 it is reset to 0 rather
@@ -402,7 +404,7 @@ Public Class FrmCos14
                         ' column 2. The trailing blank row is left out of the sum.
                         If DgvGastos.Item(2, i).Value = comparar And DgvGastos.Rows(i).DefaultCellStyle.BackColor <> Color.LightBlue Then
                             If CStr(DgvGastos.Item(4, i).Value()) <> "" Then
-                                centroCosto += DgvGastos.Item(3, i).Value()
+                                centroCosto += Val(DgvGastos.Item(3, i).Value())
                             End If
                         End If
                     Next

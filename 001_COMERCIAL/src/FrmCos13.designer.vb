@@ -130,18 +130,18 @@ Partial Class FrmCos13
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.pnlMsg.Controls.Add(Me.picMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(878, 784)
+        Me.pnlMsg.Location = New System.Drawing.Point(0, 640)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(10, 10)
+        Me.pnlMsg.Size = New System.Drawing.Size(953, 28)
         Me.pnlMsg.TabIndex = 1
         '
         'picMsg
         '
         Me.picMsg.BackColor = System.Drawing.Color.Transparent
         Me.picMsg.Image = Global.COMERCIAL.My.Resources.Resources.Info
-        Me.picMsg.Location = New System.Drawing.Point(1200, 709)
+        Me.picMsg.Location = New System.Drawing.Point(6, 5)
         Me.picMsg.Name = "picMsg"
-        Me.picMsg.Size = New System.Drawing.Size(25, 27)
+        Me.picMsg.Size = New System.Drawing.Size(18, 18)
         Me.picMsg.TabIndex = 3
         Me.picMsg.TabStop = False
         '
@@ -151,7 +151,7 @@ Partial Class FrmCos13
         Me.LblInfo.BackColor = System.Drawing.Color.Transparent
         Me.LblInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblInfo.ForeColor = System.Drawing.SystemColors.ActiveCaption
-        Me.LblInfo.Location = New System.Drawing.Point(910, 777)
+        Me.LblInfo.Location = New System.Drawing.Point(28, 8)
         Me.LblInfo.Name = "LblInfo"
         Me.LblInfo.Size = New System.Drawing.Size(14, 16)
         Me.LblInfo.TabIndex = 0
@@ -161,9 +161,9 @@ Partial Class FrmCos13
         '
         Me.pnlMenu.AutoSize = True
         Me.pnlMenu.Controls.Add(Me.tstMenu)
-        Me.pnlMenu.Location = New System.Drawing.Point(-167, 79)
+        Me.pnlMenu.Location = New System.Drawing.Point(0, 0)
         Me.pnlMenu.Name = "pnlMenu"
-        Me.pnlMenu.Size = New System.Drawing.Size(1004, 34)
+        Me.pnlMenu.Size = New System.Drawing.Size(953, 34)
         Me.pnlMenu.TabIndex = 5
         '
         'tstMenu
@@ -276,9 +276,9 @@ Partial Class FrmCos13
         Me.grbMovimientos.Controls.Add(Me.btnComponente)
         Me.grbMovimientos.Controls.Add(Me.Label12)
         Me.grbMovimientos.Controls.Add(Me.txtCodigo)
-        Me.grbMovimientos.Location = New System.Drawing.Point(-992, 110)
+        Me.grbMovimientos.Location = New System.Drawing.Point(0, 36)
         Me.grbMovimientos.Name = "grbMovimientos"
-        Me.grbMovimientos.Size = New System.Drawing.Size(953, 573)
+        Me.grbMovimientos.Size = New System.Drawing.Size(953, 600)
         Me.grbMovimientos.TabIndex = 0
         Me.grbMovimientos.TabStop = False
         Me.grbMovimientos.Text = " "
@@ -286,7 +286,7 @@ Partial Class FrmCos13
         'rdbVariable
         '
         Me.rdbVariable.AutoSize = True
-        Me.rdbVariable.Location = New System.Drawing.Point(190, 57)
+        Me.rdbVariable.Location = New System.Drawing.Point(190, 51)
         Me.rdbVariable.Name = "rdbVariable"
         Me.rdbVariable.Size = New System.Drawing.Size(61, 17)
         Me.rdbVariable.TabIndex = 23
@@ -298,7 +298,7 @@ Partial Class FrmCos13
         Me.rdbFijo.AutoSize = True
         Me.rdbFijo.Checked = True
         Me.rdbFijo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rdbFijo.Location = New System.Drawing.Point(122, 56)
+        Me.rdbFijo.Location = New System.Drawing.Point(122, 50)
         Me.rdbFijo.Name = "rdbFijo"
         Me.rdbFijo.Size = New System.Drawing.Size(46, 20)
         Me.rdbFijo.TabIndex = 22
@@ -332,13 +332,13 @@ Partial Class FrmCos13
         DataGridViewCellStyle139.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle139.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvExportar.DefaultCellStyle = DataGridViewCellStyle139
-        Me.dgvExportar.Location = New System.Drawing.Point(5, 183)
+        Me.dgvExportar.Location = New System.Drawing.Point(5, 145)
         Me.dgvExportar.MultiSelect = False
         Me.dgvExportar.Name = "dgvExportar"
         Me.dgvExportar.RowHeadersVisible = False
         Me.dgvExportar.RowHeadersWidth = 50
         Me.dgvExportar.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvExportar.Size = New System.Drawing.Size(941, 387)
+        Me.dgvExportar.Size = New System.Drawing.Size(941, 445)
         Me.dgvExportar.TabIndex = 21
         Me.dgvExportar.Visible = False
         '
@@ -347,7 +347,7 @@ Partial Class FrmCos13
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(697, 139)
+        Me.Label7.Location = New System.Drawing.Point(230, 82)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(129, 18)
         Me.Label7.TabIndex = 19
@@ -357,7 +357,7 @@ Partial Class FrmCos13
         '
         Me.txtMonto1.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtMonto1.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtMonto1.Location = New System.Drawing.Point(825, 157)
+        Me.txtMonto1.Location = New System.Drawing.Point(360, 80)
         Me.txtMonto1.Name = "txtMonto1"
         Me.txtMonto1.Size = New System.Drawing.Size(121, 21)
         Me.txtMonto1.TabIndex = 18
@@ -365,9 +365,9 @@ Partial Class FrmCos13
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel1.Location = New System.Drawing.Point(563, 91)
+        Me.Panel1.Location = New System.Drawing.Point(940, 110)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(386, 22)
+        Me.Panel1.Size = New System.Drawing.Size(1, 1)
         Me.Panel1.TabIndex = 17
         '
         'Label2
@@ -375,7 +375,7 @@ Partial Class FrmCos13
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label2.Location = New System.Drawing.Point(295, 65)
+        Me.Label2.Location = New System.Drawing.Point(410, 53)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(67, 13)
         Me.Label2.TabIndex = 46
@@ -385,7 +385,7 @@ Partial Class FrmCos13
         '
         Me.txtCtaAbono.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCtaAbono.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCtaAbono.Location = New System.Drawing.Point(368, 60)
+        Me.txtCtaAbono.Location = New System.Drawing.Point(480, 50)
         Me.txtCtaAbono.Name = "txtCtaAbono"
         Me.txtCtaAbono.Size = New System.Drawing.Size(143, 21)
         Me.txtCtaAbono.TabIndex = 25
@@ -416,13 +416,13 @@ Partial Class FrmCos13
         DataGridViewCellStyle141.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle141.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvMontos.DefaultCellStyle = DataGridViewCellStyle141
-        Me.dgvMontos.Location = New System.Drawing.Point(5, 183)
+        Me.dgvMontos.Location = New System.Drawing.Point(5, 145)
         Me.dgvMontos.MultiSelect = False
         Me.dgvMontos.Name = "dgvMontos"
         Me.dgvMontos.RowHeadersVisible = False
         Me.dgvMontos.RowHeadersWidth = 50
         Me.dgvMontos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvMontos.Size = New System.Drawing.Size(941, 387)
+        Me.dgvMontos.Size = New System.Drawing.Size(941, 445)
         Me.dgvMontos.TabIndex = 20
         '
         'Panel32
@@ -435,7 +435,7 @@ Partial Class FrmCos13
         Me.Panel32.Controls.Add(Me.nudAnio)
         Me.Panel32.Controls.Add(Me.cmbMes)
         Me.Panel32.Controls.Add(Me.Label6)
-        Me.Panel32.Location = New System.Drawing.Point(0, 18)
+        Me.Panel32.Location = New System.Drawing.Point(0, 110)
         Me.Panel32.Name = "Panel32"
         Me.Panel32.Size = New System.Drawing.Size(941, 29)
         Me.Panel32.TabIndex = 16
@@ -497,7 +497,7 @@ Partial Class FrmCos13
         Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label1.Location = New System.Drawing.Point(476, 139)
+        Me.Label1.Location = New System.Drawing.Point(5, 84)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(62, 13)
         Me.Label1.TabIndex = 28
@@ -507,7 +507,7 @@ Partial Class FrmCos13
         '
         Me.txtMonto.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtMonto.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtMonto.Location = New System.Drawing.Point(539, 135)
+        Me.txtMonto.Location = New System.Drawing.Point(80, 80)
         Me.txtMonto.Name = "txtMonto"
         Me.txtMonto.Size = New System.Drawing.Size(138, 21)
         Me.txtMonto.TabIndex = 6
@@ -517,9 +517,9 @@ Partial Class FrmCos13
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.DarkRed
-        Me.Label13.Location = New System.Drawing.Point(438, 102)
+        Me.Label13.Location = New System.Drawing.Point(490, 84)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(511, 19)
+        Me.Label13.Size = New System.Drawing.Size(450, 19)
         Me.Label13.TabIndex = 15
         Me.Label13.Text = "No aplica para productos con criterio de control (Lotes, Pedimentos, Series y Car" &
     "acterísticas)"
@@ -528,7 +528,7 @@ Partial Class FrmCos13
         '
         Me.dtpfechaMov.Enabled = False
         Me.dtpfechaMov.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpfechaMov.Location = New System.Drawing.Point(437, 59)
+        Me.dtpfechaMov.Location = New System.Drawing.Point(306, 50)
         Me.dtpfechaMov.Name = "dtpfechaMov"
         Me.dtpfechaMov.Size = New System.Drawing.Size(96, 20)
         Me.dtpfechaMov.TabIndex = 26
@@ -536,7 +536,7 @@ Partial Class FrmCos13
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(396, 63)
+        Me.Label8.Location = New System.Drawing.Point(268, 53)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(37, 13)
         Me.Label8.TabIndex = 31
@@ -548,7 +548,7 @@ Partial Class FrmCos13
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label5.Location = New System.Drawing.Point(274, 91)
+        Me.Label5.Location = New System.Drawing.Point(300, 21)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(88, 13)
         Me.Label5.TabIndex = 34
@@ -558,9 +558,9 @@ Partial Class FrmCos13
         '
         Me.TxtDescrip.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.TxtDescrip.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TxtDescrip.Location = New System.Drawing.Point(58, 96)
+        Me.TxtDescrip.Location = New System.Drawing.Point(370, 18)
         Me.TxtDescrip.Name = "TxtDescrip"
-        Me.TxtDescrip.Size = New System.Drawing.Size(211, 21)
+        Me.TxtDescrip.Size = New System.Drawing.Size(300, 21)
         Me.TxtDescrip.TabIndex = 11
         '
         'Label3
@@ -568,7 +568,7 @@ Partial Class FrmCos13
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label3.Location = New System.Drawing.Point(476, 65)
+        Me.Label3.Location = New System.Drawing.Point(630, 53)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(90, 13)
         Me.Label3.TabIndex = 53
@@ -578,7 +578,7 @@ Partial Class FrmCos13
         '
         Me.txtCtaCargo.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCtaCargo.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCtaCargo.Location = New System.Drawing.Point(539, 60)
+        Me.txtCtaCargo.Location = New System.Drawing.Point(725, 50)
         Me.txtCtaCargo.Name = "txtCtaCargo"
         Me.txtCtaCargo.Size = New System.Drawing.Size(147, 21)
         Me.txtCtaCargo.TabIndex = 24
@@ -587,7 +587,7 @@ Partial Class FrmCos13
         '
         Me.btnComponente.Image = Global.COMERCIAL.My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnComponente.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnComponente.Location = New System.Drawing.Point(264, 13)
+        Me.btnComponente.Location = New System.Drawing.Point(264, 17)
         Me.btnComponente.Name = "btnComponente"
         Me.btnComponente.Size = New System.Drawing.Size(28, 23)
         Me.btnComponente.TabIndex = 12
@@ -601,7 +601,7 @@ Partial Class FrmCos13
         Me.Label12.BackColor = System.Drawing.Color.Transparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label12.Location = New System.Drawing.Point(7, 18)
+        Me.Label12.Location = New System.Drawing.Point(7, 21)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(50, 13)
         Me.Label12.TabIndex = 51
@@ -611,7 +611,7 @@ Partial Class FrmCos13
         '
         Me.txtCodigo.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCodigo.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCodigo.Location = New System.Drawing.Point(58, 14)
+        Me.txtCodigo.Location = New System.Drawing.Point(58, 18)
         Me.txtCodigo.Name = "txtCodigo"
         Me.txtCodigo.Size = New System.Drawing.Size(200, 21)
         Me.txtCodigo.TabIndex = 1
@@ -682,7 +682,7 @@ Partial Class FrmCos13
         Me.pnlExporta.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.pnlExporta.Controls.Add(Me.Panel21)
         Me.pnlExporta.Controls.Add(Me.Panel20)
-        Me.pnlExporta.Location = New System.Drawing.Point(-921, 103)
+        Me.pnlExporta.Location = New System.Drawing.Point(28, 103)
         Me.pnlExporta.Name = "pnlExporta"
         Me.pnlExporta.Size = New System.Drawing.Size(897, 359)
         Me.pnlExporta.TabIndex = 67
@@ -703,7 +703,7 @@ Partial Class FrmCos13
         Me.Panel21.Controls.Add(Me.txtMes)
         Me.Panel21.Controls.Add(Me.Label25)
         Me.Panel21.Controls.Add(Me.txtCodDup)
-        Me.Panel21.Location = New System.Drawing.Point(-992, 16)
+        Me.Panel21.Location = New System.Drawing.Point(140, 40)
         Me.Panel21.Name = "Panel21"
         Me.Panel21.Size = New System.Drawing.Size(618, 244)
         Me.Panel21.TabIndex = 62
@@ -885,7 +885,7 @@ Partial Class FrmCos13
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(5, 61)
+        Me.Label14.Location = New System.Drawing.Point(5, 53)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(111, 13)
         Me.Label14.TabIndex = 24

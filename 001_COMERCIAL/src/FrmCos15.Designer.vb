@@ -69,9 +69,9 @@ Partial Class FrmCos15
         Me.pnlBuscaProd.Controls.Add(Me.Label3)
         Me.pnlBuscaProd.Controls.Add(Me.txtCodigoP)
         Me.pnlBuscaProd.Controls.Add(Me.Label21)
-        Me.pnlBuscaProd.Location = New System.Drawing.Point(-720, 85)
+        Me.pnlBuscaProd.Location = New System.Drawing.Point(0, 40)
         Me.pnlBuscaProd.Name = "pnlBuscaProd"
-        Me.pnlBuscaProd.Size = New System.Drawing.Size(1235, 567)
+        Me.pnlBuscaProd.Size = New System.Drawing.Size(780, 400)
         Me.pnlBuscaProd.TabIndex = 1
         '
         'bttnCodigo
@@ -81,9 +81,9 @@ Partial Class FrmCos15
         Me.bttnCodigo.ForeColor = System.Drawing.SystemColors.WindowText
         Me.bttnCodigo.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.bttnCodigo.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.bttnCodigo.Location = New System.Drawing.Point(1685, 43)
+        Me.bttnCodigo.Location = New System.Drawing.Point(215, 24)
         Me.bttnCodigo.Name = "bttnCodigo"
-        Me.bttnCodigo.Size = New System.Drawing.Size(60, 32)
+        Me.bttnCodigo.Size = New System.Drawing.Size(40, 24)
         Me.bttnCodigo.TabIndex = 8
         Me.bttnCodigo.Text = "F3"
         Me.bttnCodigo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -95,9 +95,9 @@ Partial Class FrmCos15
         Me.Panel32.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel32.BackgroundImage = My.Resources.Resources.degradado2
         Me.Panel32.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.Panel32.Location = New System.Drawing.Point(35, 29)
+        Me.Panel32.Location = New System.Drawing.Point(770, 0)
         Me.Panel32.Name = "Panel32"
-        Me.Panel32.Size = New System.Drawing.Size(1161, 46)
+        Me.Panel32.Size = New System.Drawing.Size(1, 1)
         Me.Panel32.TabIndex = 25
         '
         'cmbProcesos
@@ -107,9 +107,9 @@ Partial Class FrmCos15
         Me.cmbProcesos.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbProcesos.FormattingEnabled = True
         Me.cmbProcesos.ItemHeight = 3
-        Me.cmbProcesos.Location = New System.Drawing.Point(35, 80)
+        Me.cmbProcesos.Location = New System.Drawing.Point(10, 71)
         Me.cmbProcesos.Name = "cmbProcesos"
-        Me.cmbProcesos.Size = New System.Drawing.Size(705, 21)
+        Me.cmbProcesos.Size = New System.Drawing.Size(400, 21)
         Me.cmbProcesos.TabIndex = 21
         Me.cmbProcesos.ValueMember = "id_pross"
         '
@@ -118,7 +118,7 @@ Partial Class FrmCos15
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label1.Location = New System.Drawing.Point(34, 63)
+        Me.Label1.Location = New System.Drawing.Point(10, 55)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(45, 13)
         Me.Label1.TabIndex = 20
@@ -134,12 +134,12 @@ Partial Class FrmCos15
         Me.DgvGastos.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.DgvGastos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvGastos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.cTipo})
-        Me.DgvGastos.Location = New System.Drawing.Point(37, 120)
+        Me.DgvGastos.Location = New System.Drawing.Point(10, 100)
         Me.DgvGastos.Name = "DgvGastos"
         Me.DgvGastos.RowHeadersVisible = False
         Me.DgvGastos.RowHeadersWidth = 30
         Me.DgvGastos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DgvGastos.Size = New System.Drawing.Size(705, 273)
+        Me.DgvGastos.Size = New System.Drawing.Size(755, 290)
         Me.DgvGastos.TabIndex = 19
         '
         'Column1
@@ -169,9 +169,9 @@ Partial Class FrmCos15
         Me.txtNombreP.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtNombreP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNombreP.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtNombreP.Location = New System.Drawing.Point(225, 80)
+        Me.txtNombreP.Location = New System.Drawing.Point(265, 26)
         Me.txtNombreP.Name = "txtNombreP"
-        Me.txtNombreP.Size = New System.Drawing.Size(515, 21)
+        Me.txtNombreP.Size = New System.Drawing.Size(500, 21)
         Me.txtNombreP.TabIndex = 7
         '
         'Label3
@@ -179,7 +179,7 @@ Partial Class FrmCos15
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label3.Location = New System.Drawing.Point(223, 63)
+        Me.Label3.Location = New System.Drawing.Point(265, 10)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(63, 13)
         Me.Label3.TabIndex = 6
@@ -190,9 +190,9 @@ Partial Class FrmCos15
         Me.txtCodigoP.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtCodigoP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtCodigoP.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtCodigoP.Location = New System.Drawing.Point(37, 43)
+        Me.txtCodigoP.Location = New System.Drawing.Point(10, 26)
         Me.txtCodigoP.Name = "txtCodigoP"
-        Me.txtCodigoP.Size = New System.Drawing.Size(1646, 21)
+        Me.txtCodigoP.Size = New System.Drawing.Size(200, 21)
         Me.txtCodigoP.TabIndex = 1
         '
         'Label21
@@ -200,7 +200,7 @@ Partial Class FrmCos15
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label21.Location = New System.Drawing.Point(35, 26)
+        Me.Label21.Location = New System.Drawing.Point(10, 10)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(40, 13)
         Me.Label21.TabIndex = 0
@@ -211,9 +211,9 @@ Partial Class FrmCos15
         Me.pnlMenu.BackgroundImage = My.Resources.Resources.BarraM
         Me.pnlMenu.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMenu.Controls.Add(Me.tsMenu)
-        Me.pnlMenu.Location = New System.Drawing.Point(-1654, 0)
+        Me.pnlMenu.Location = New System.Drawing.Point(0, 0)
         Me.pnlMenu.Name = "pnlMenu"
-        Me.pnlMenu.Size = New System.Drawing.Size(1920, 30)
+        Me.pnlMenu.Size = New System.Drawing.Size(780, 36)
         Me.pnlMenu.TabIndex = 0
         '
         'tsMenu
@@ -225,9 +225,9 @@ Partial Class FrmCos15
         Me.tsMenu.ImageScalingSize = New System.Drawing.Size(27, 27)
         Me.tsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tstFormula, Me.tstAnalizar, Me.tstGrafico, Me.ToolStripButton2, Me.tsbActiva, Me.ToolStripButton3, Me.ToolStripSeparator1, Me.ToolStripButton1})
         Me.tsMenu.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
-        Me.tsMenu.Location = New System.Drawing.Point(272, 0)
+        Me.tsMenu.Location = New System.Drawing.Point(0, 0)
         Me.tsMenu.Name = "tsMenu"
-        Me.tsMenu.Size = New System.Drawing.Size(1375, 34)
+        Me.tsMenu.Size = New System.Drawing.Size(780, 34)
         Me.tsMenu.TabIndex = 6
         Me.tsMenu.TabStop = True
         Me.tsMenu.Text = "ToolStrip1"
@@ -329,9 +329,9 @@ Partial Class FrmCos15
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.pnlMsg.Controls.Add(Me.LblInfo)
         Me.pnlMsg.Controls.Add(Me.picMensajes)
-        Me.pnlMsg.Location = New System.Drawing.Point(13, 747)
+        Me.pnlMsg.Location = New System.Drawing.Point(0, 448)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(1889, 30)
+        Me.pnlMsg.Size = New System.Drawing.Size(780, 30)
         Me.pnlMsg.TabIndex = 2
         '
         'LblInfo
@@ -359,7 +359,7 @@ Partial Class FrmCos15
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1904, 784)
+        Me.ClientSize = New System.Drawing.Size(780, 480)
         Me.Controls.Add(Me.pnlBuscaProd)
         Me.Controls.Add(Me.pnlMenu)
         Me.Controls.Add(Me.pnlMsg)

@@ -169,7 +169,7 @@ Partial Class FrmCos12
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Tile
         Me.pnlMsg.Controls.Add(Me.PicMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(989, -2)
+        Me.pnlMsg.Location = New System.Drawing.Point(989, 0)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(471, 49)
         Me.pnlMsg.TabIndex = 8

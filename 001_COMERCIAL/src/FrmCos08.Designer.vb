@@ -239,16 +239,16 @@ Partial Class FrmCos08
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.pnlMsg.Controls.Add(Me.PicMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(4332, -2310)
+        Me.pnlMsg.Location = New System.Drawing.Point(0, 610)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(1104, 40)
+        Me.pnlMsg.Size = New System.Drawing.Size(960, 30)
         Me.pnlMsg.TabIndex = 11
         '
         'PicMsg
         '
         Me.PicMsg.BackColor = System.Drawing.Color.Transparent
         Me.PicMsg.Image = My.Resources.Resources.Info
-        Me.PicMsg.Location = New System.Drawing.Point(809, 8)
+        Me.PicMsg.Location = New System.Drawing.Point(8, 3)
         Me.PicMsg.Name = "PicMsg"
         Me.PicMsg.Size = New System.Drawing.Size(25, 25)
         Me.PicMsg.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
@@ -261,7 +261,7 @@ Partial Class FrmCos08
         Me.LblInfo.BackColor = System.Drawing.Color.Transparent
         Me.LblInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblInfo.ForeColor = System.Drawing.Color.Tomato
-        Me.LblInfo.Location = New System.Drawing.Point(-1286, -308)
+        Me.LblInfo.Location = New System.Drawing.Point(40, 8)
         Me.LblInfo.Name = "LblInfo"
         Me.LblInfo.Size = New System.Drawing.Size(19, 16)
         Me.LblInfo.TabIndex = 32
@@ -304,16 +304,16 @@ Partial Class FrmCos08
         Me.grbDocto.Controls.Add(Me.TxtDescrip)
         Me.grbDocto.Controls.Add(Me.TxtCodigo)
         Me.grbDocto.Controls.Add(Me.GroupBox2)
-        Me.grbDocto.Location = New System.Drawing.Point(4115, 775)
+        Me.grbDocto.Location = New System.Drawing.Point(5, 68)
         Me.grbDocto.Name = "grbDocto"
-        Me.grbDocto.Size = New System.Drawing.Size(945, 352)
+        Me.grbDocto.Size = New System.Drawing.Size(945, 200)
         Me.grbDocto.TabIndex = 8
         Me.grbDocto.TabStop = False
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(79, 42)
+        Me.Label3.Location = New System.Drawing.Point(10, 22)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(37, 13)
         Me.Label3.TabIndex = 0
@@ -324,9 +324,9 @@ Partial Class FrmCos08
         Me.GroupBox3.Controls.Add(Me.rdbCantidad)
         Me.GroupBox3.Controls.Add(Me.rdbCosto)
         Me.GroupBox3.Controls.Add(Me.Label12)
-        Me.GroupBox3.Location = New System.Drawing.Point(81, 262)
+        Me.GroupBox3.Location = New System.Drawing.Point(10, 158)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(862, 45)
+        Me.GroupBox3.Size = New System.Drawing.Size(450, 40)
         Me.GroupBox3.TabIndex = 6
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Base para el Prorrateo"
@@ -334,7 +334,7 @@ Partial Class FrmCos08
         'rdbCantidad
         '
         Me.rdbCantidad.AutoSize = True
-        Me.rdbCantidad.Location = New System.Drawing.Point(290, 18)
+        Me.rdbCantidad.Location = New System.Drawing.Point(200, 16)
         Me.rdbCantidad.Name = "rdbCantidad"
         Me.rdbCantidad.Size = New System.Drawing.Size(69, 17)
         Me.rdbCantidad.TabIndex = 2
@@ -345,7 +345,7 @@ Partial Class FrmCos08
         '
         Me.rdbCosto.AutoSize = True
         Me.rdbCosto.Checked = True
-        Me.rdbCosto.Location = New System.Drawing.Point(115, 18)
+        Me.rdbCosto.Location = New System.Drawing.Point(115, 16)
         Me.rdbCosto.Name = "rdbCosto"
         Me.rdbCosto.Size = New System.Drawing.Size(54, 17)
         Me.rdbCosto.TabIndex = 1
@@ -364,7 +364,7 @@ Partial Class FrmCos08
         'dtpFecha
         '
         Me.dtpFecha.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFecha.Location = New System.Drawing.Point(124, 36)
+        Me.dtpFecha.Location = New System.Drawing.Point(60, 18)
         Me.dtpFecha.Name = "dtpFecha"
         Me.dtpFecha.Size = New System.Drawing.Size(97, 20)
         Me.dtpFecha.TabIndex = 1
@@ -372,15 +372,15 @@ Partial Class FrmCos08
         'Panel11
         '
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(227, 56)
+        Me.Panel11.Location = New System.Drawing.Point(0, 0)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(140, 1)
+        Me.Panel11.Size = New System.Drawing.Size(1, 1)
         Me.Panel11.TabIndex = 9
         '
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(-986, -596)
+        Me.Label11.Location = New System.Drawing.Point(10, 134)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(43, 13)
         Me.Label11.TabIndex = 5
@@ -390,9 +390,9 @@ Partial Class FrmCos08
         '
         Me.txtImporte.BackColor = System.Drawing.SystemColors.Control
         Me.txtImporte.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtImporte.Location = New System.Drawing.Point(-988, -585)
+        Me.txtImporte.Location = New System.Drawing.Point(110, 130)
         Me.txtImporte.Name = "txtImporte"
-        Me.txtImporte.Size = New System.Drawing.Size(167, 22)
+        Me.txtImporte.Size = New System.Drawing.Size(150, 22)
         Me.txtImporte.TabIndex = 6
         '
         'Panel10
@@ -431,9 +431,9 @@ Partial Class FrmCos08
         Me.Panel8.Controls.Add(Me.Panel9)
         Me.Panel8.Controls.Add(Me.Label9)
         Me.Panel8.Controls.Add(Me.TextBox5)
-        Me.Panel8.Location = New System.Drawing.Point(776, -7)
+        Me.Panel8.Location = New System.Drawing.Point(0, 0)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(48, 30)
+        Me.Panel8.Size = New System.Drawing.Size(1, 1)
         Me.Panel8.TabIndex = 30
         '
         'Panel9
@@ -466,7 +466,7 @@ Partial Class FrmCos08
         'lblNomAlm
         '
         Me.lblNomAlm.AutoSize = True
-        Me.lblNomAlm.Location = New System.Drawing.Point(4307, -1417)
+        Me.lblNomAlm.Location = New System.Drawing.Point(315, 78)
         Me.lblNomAlm.Name = "lblNomAlm"
         Me.lblNomAlm.Size = New System.Drawing.Size(61, 13)
         Me.lblNomAlm.TabIndex = 20
@@ -477,23 +477,23 @@ Partial Class FrmCos08
         Me.txtDesAlm.BackColor = System.Drawing.SystemColors.Control
         Me.txtDesAlm.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDesAlm.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDesAlm.Location = New System.Drawing.Point(3198, -1106)
+        Me.txtDesAlm.Location = New System.Drawing.Point(395, 76)
         Me.txtDesAlm.Name = "txtDesAlm"
-        Me.txtDesAlm.Size = New System.Drawing.Size(660, 18)
+        Me.txtDesAlm.Size = New System.Drawing.Size(530, 18)
         Me.txtDesAlm.TabIndex = 23
         '
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(-643, -1187)
+        Me.Panel4.Location = New System.Drawing.Point(0, 0)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(100, 1)
+        Me.Panel4.Size = New System.Drawing.Size(1, 1)
         Me.Panel4.TabIndex = 34
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(-1986, 48)
+        Me.Label1.Location = New System.Drawing.Point(315, 50)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(61, 13)
         Me.Label1.TabIndex = 3
@@ -504,9 +504,9 @@ Partial Class FrmCos08
         Me.txtDesConcep.BackColor = System.Drawing.SystemColors.Control
         Me.txtDesConcep.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDesConcep.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtDesConcep.Location = New System.Drawing.Point(7523, 63)
+        Me.txtDesConcep.Location = New System.Drawing.Point(395, 46)
         Me.txtDesConcep.Name = "txtDesConcep"
-        Me.txtDesConcep.Size = New System.Drawing.Size(646, 22)
+        Me.txtDesConcep.Size = New System.Drawing.Size(530, 22)
         Me.txtDesConcep.TabIndex = 4
         '
         'Button3
@@ -555,9 +555,9 @@ Partial Class FrmCos08
         '
         Me.Button2.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button2.Location = New System.Drawing.Point(930, 101)
+        Me.Button2.Location = New System.Drawing.Point(265, 73)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(185, 35)
+        Me.Button2.Size = New System.Drawing.Size(40, 24)
         Me.Button2.TabIndex = 19
         Me.Button2.Text = "F3"
         Me.Button2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -566,15 +566,15 @@ Partial Class FrmCos08
         'Panel2
         '
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Location = New System.Drawing.Point(81, 104)
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(847, 1)
+        Me.Panel2.Size = New System.Drawing.Size(1, 1)
         Me.Panel2.TabIndex = 19
         '
         'lblAm
         '
         Me.lblAm.AutoSize = True
-        Me.lblAm.Location = New System.Drawing.Point(16, 105)
+        Me.lblAm.Location = New System.Drawing.Point(10, 78)
         Me.lblAm.Name = "lblAm"
         Me.lblAm.Size = New System.Drawing.Size(47, 13)
         Me.lblAm.TabIndex = 7
@@ -584,18 +584,18 @@ Partial Class FrmCos08
         '
         Me.txtCodAlm.BackColor = System.Drawing.SystemColors.Control
         Me.txtCodAlm.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtCodAlm.Location = New System.Drawing.Point(211, 113)
+        Me.txtCodAlm.Location = New System.Drawing.Point(110, 74)
         Me.txtCodAlm.Name = "txtCodAlm"
-        Me.txtCodAlm.Size = New System.Drawing.Size(717, 22)
+        Me.txtCodAlm.Size = New System.Drawing.Size(150, 22)
         Me.txtCodAlm.TabIndex = 10
         '
         'Button1
         '
         Me.Button1.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button1.Location = New System.Drawing.Point(930, 23)
+        Me.Button1.Location = New System.Drawing.Point(265, 45)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(185, 35)
+        Me.Button1.Size = New System.Drawing.Size(40, 24)
         Me.Button1.TabIndex = 15
         Me.Button1.Text = "F3"
         Me.Button1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -604,34 +604,34 @@ Partial Class FrmCos08
         'Panel7
         '
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(7269, 90)
+        Me.Panel7.Location = New System.Drawing.Point(0, 0)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(923, 930)
+        Me.Panel7.Size = New System.Drawing.Size(1, 1)
         Me.Panel7.TabIndex = 24
         '
         'Panel6
         '
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(5148, 150)
+        Me.Panel6.Location = New System.Drawing.Point(0, 0)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(1982, 125)
+        Me.Panel6.Size = New System.Drawing.Size(1, 1)
         Me.Panel6.TabIndex = 18
         '
         'Panel5
         '
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel5.Location = New System.Drawing.Point(4311, 136)
+        Me.Panel5.Location = New System.Drawing.Point(0, 0)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(283, 278)
+        Me.Panel5.Size = New System.Drawing.Size(1, 1)
         Me.Panel5.TabIndex = 8
         '
         'btnConcepto
         '
         Me.btnConcepto.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnConcepto.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnConcepto.Location = New System.Drawing.Point(7835, 150)
+        Me.btnConcepto.Location = New System.Drawing.Point(265, 101)
         Me.btnConcepto.Name = "btnConcepto"
-        Me.btnConcepto.Size = New System.Drawing.Size(191, 35)
+        Me.btnConcepto.Size = New System.Drawing.Size(40, 24)
         Me.btnConcepto.TabIndex = 5
         Me.btnConcepto.Text = "F3"
         Me.btnConcepto.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -640,7 +640,7 @@ Partial Class FrmCos08
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(907, 154)
+        Me.Label5.Location = New System.Drawing.Point(10, 50)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(56, 13)
         Me.Label5.TabIndex = 8
@@ -649,7 +649,7 @@ Partial Class FrmCos08
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(4059, 161)
+        Me.Label4.Location = New System.Drawing.Point(315, 106)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(61, 13)
         Me.Label4.TabIndex = 1
@@ -658,7 +658,7 @@ Partial Class FrmCos08
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(80, 288)
+        Me.Label2.Location = New System.Drawing.Point(10, 106)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(113, 13)
         Me.Label2.TabIndex = 2
@@ -668,9 +668,9 @@ Partial Class FrmCos08
         '
         Me.txtCodConcep.BackColor = System.Drawing.SystemColors.Control
         Me.txtCodConcep.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtCodConcep.Location = New System.Drawing.Point(3918, 3341)
+        Me.txtCodConcep.Location = New System.Drawing.Point(110, 46)
         Me.txtCodConcep.Name = "txtCodConcep"
-        Me.txtCodConcep.Size = New System.Drawing.Size(4999, 22)
+        Me.txtCodConcep.Size = New System.Drawing.Size(150, 22)
         Me.txtCodConcep.TabIndex = 22
         '
         'TxtDescrip
@@ -678,18 +678,18 @@ Partial Class FrmCos08
         Me.TxtDescrip.BackColor = System.Drawing.SystemColors.Control
         Me.TxtDescrip.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TxtDescrip.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TxtDescrip.Location = New System.Drawing.Point(4378, 3220)
+        Me.TxtDescrip.Location = New System.Drawing.Point(395, 102)
         Me.TxtDescrip.Name = "TxtDescrip"
-        Me.TxtDescrip.Size = New System.Drawing.Size(2641, 22)
+        Me.TxtDescrip.Size = New System.Drawing.Size(530, 22)
         Me.TxtDescrip.TabIndex = 21
         '
         'TxtCodigo
         '
         Me.TxtCodigo.BackColor = System.Drawing.SystemColors.Control
         Me.TxtCodigo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TxtCodigo.Location = New System.Drawing.Point(-826, -696)
+        Me.TxtCodigo.Location = New System.Drawing.Point(130, 102)
         Me.TxtCodigo.Name = "TxtCodigo"
-        Me.TxtCodigo.Size = New System.Drawing.Size(4999, 22)
+        Me.TxtCodigo.Size = New System.Drawing.Size(130, 22)
         Me.TxtCodigo.TabIndex = 1
         '
         'GroupBox2
@@ -697,16 +697,16 @@ Partial Class FrmCos08
         Me.GroupBox2.Controls.Add(Me.rdbCostoProd)
         Me.GroupBox2.Controls.Add(Me.rdbCostoAdmin)
         Me.GroupBox2.Controls.Add(Me.Label8)
-        Me.GroupBox2.Location = New System.Drawing.Point(82, 310)
+        Me.GroupBox2.Location = New System.Drawing.Point(470, 158)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(862, 41)
+        Me.GroupBox2.Size = New System.Drawing.Size(465, 40)
         Me.GroupBox2.TabIndex = 13
         Me.GroupBox2.TabStop = False
         '
         'rdbCostoProd
         '
         Me.rdbCostoProd.AutoSize = True
-        Me.rdbCostoProd.Location = New System.Drawing.Point(376, 12)
+        Me.rdbCostoProd.Location = New System.Drawing.Point(250, 16)
         Me.rdbCostoProd.Name = "rdbCostoProd"
         Me.rdbCostoProd.Size = New System.Drawing.Size(207, 17)
         Me.rdbCostoProd.TabIndex = 12
@@ -717,7 +717,7 @@ Partial Class FrmCos08
         '
         Me.rdbCostoAdmin.AutoSize = True
         Me.rdbCostoAdmin.Checked = True
-        Me.rdbCostoAdmin.Location = New System.Drawing.Point(115, 12)
+        Me.rdbCostoAdmin.Location = New System.Drawing.Point(10, 16)
         Me.rdbCostoAdmin.Name = "rdbCostoAdmin"
         Me.rdbCostoAdmin.Size = New System.Drawing.Size(235, 17)
         Me.rdbCostoAdmin.TabIndex = 11
@@ -738,9 +738,9 @@ Partial Class FrmCos08
         Me.pnlMenu.AutoSize = True
         Me.pnlMenu.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.pnlMenu.Controls.Add(Me.ToolStrip1)
-        Me.pnlMenu.Location = New System.Drawing.Point(-1286, 1)
+        Me.pnlMenu.Location = New System.Drawing.Point(0, 0)
         Me.pnlMenu.Name = "pnlMenu"
-        Me.pnlMenu.Size = New System.Drawing.Size(1183, 65)
+        Me.pnlMenu.Size = New System.Drawing.Size(960, 65)
         Me.pnlMenu.TabIndex = 26
         '
         'ToolStrip1
@@ -754,7 +754,7 @@ Partial Class FrmCos08
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
-        Me.ToolStrip1.Size = New System.Drawing.Size(8648, 61)
+        Me.ToolStrip1.Size = New System.Drawing.Size(960, 61)
         Me.ToolStrip1.TabIndex = 4
         Me.ToolStrip1.Text = "ToolStrip1"
         '
@@ -840,9 +840,9 @@ Partial Class FrmCos08
         '
         Me.grbProrra.Controls.Add(Me.Panel12)
         Me.grbProrra.Controls.Add(Me.dgvProrrateo)
-        Me.grbProrra.Location = New System.Drawing.Point(3, 4682)
+        Me.grbProrra.Location = New System.Drawing.Point(5, 272)
         Me.grbProrra.Name = "grbProrra"
-        Me.grbProrra.Size = New System.Drawing.Size(1403, 444)
+        Me.grbProrra.Size = New System.Drawing.Size(945, 335)
         Me.grbProrra.TabIndex = 14
         Me.grbProrra.TabStop = False
         '
@@ -853,9 +853,9 @@ Partial Class FrmCos08
         Me.Panel12.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel12.Controls.Add(Me.lblMatPri)
-        Me.Panel12.Location = New System.Drawing.Point(3, -4505)
+        Me.Panel12.Location = New System.Drawing.Point(3, 15)
         Me.Panel12.Name = "Panel12"
-        Me.Panel12.Size = New System.Drawing.Size(5782, 30)
+        Me.Panel12.Size = New System.Drawing.Size(935, 24)
         Me.Panel12.TabIndex = 37
         '
         'lblMatPri
@@ -864,7 +864,7 @@ Partial Class FrmCos08
         Me.lblMatPri.BackColor = System.Drawing.Color.Transparent
         Me.lblMatPri.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMatPri.ForeColor = System.Drawing.Color.Peru
-        Me.lblMatPri.Location = New System.Drawing.Point(-2379, -11120)
+        Me.lblMatPri.Location = New System.Drawing.Point(5, 4)
         Me.lblMatPri.Name = "lblMatPri"
         Me.lblMatPri.Size = New System.Drawing.Size(106, 16)
         Me.lblMatPri.TabIndex = 1
@@ -896,7 +896,7 @@ Partial Class FrmCos08
         DataGridViewCellStyle77.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle77.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvProrrateo.DefaultCellStyle = DataGridViewCellStyle77
-        Me.dgvProrrateo.Location = New System.Drawing.Point(9, 9)
+        Me.dgvProrrateo.Location = New System.Drawing.Point(3, 42)
         Me.dgvProrrateo.Name = "dgvProrrateo"
         DataGridViewCellStyle78.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle78.BackColor = System.Drawing.SystemColors.Control
@@ -908,7 +908,7 @@ Partial Class FrmCos08
         Me.dgvProrrateo.RowHeadersDefaultCellStyle = DataGridViewCellStyle78
         Me.dgvProrrateo.RowHeadersVisible = False
         Me.dgvProrrateo.RowHeadersWidth = 50
-        Me.dgvProrrateo.Size = New System.Drawing.Size(13848, 12584)
+        Me.dgvProrrateo.Size = New System.Drawing.Size(935, 288)
         Me.dgvProrrateo.TabIndex = 15
         '
         'cMP01
@@ -997,9 +997,9 @@ Partial Class FrmCos08
         Me.PnlRango.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PnlRango.Controls.Add(Me.stackPanel1)
         Me.PnlRango.Controls.Add(Me.Panel13)
-        Me.PnlRango.Location = New System.Drawing.Point(-4465, -1199)
+        Me.PnlRango.Location = New System.Drawing.Point(130, 120)
         Me.PnlRango.Name = "PnlRango"
-        Me.PnlRango.Size = New System.Drawing.Size(4253, 891)
+        Me.PnlRango.Size = New System.Drawing.Size(700, 420)
         Me.PnlRango.TabIndex = 70
         Me.PnlRango.Visible = False
         '
@@ -1012,9 +1012,9 @@ Partial Class FrmCos08
         Me.stackPanel1.Controls.Add(Me.grb01)
         Me.stackPanel1.Controls.Add(Me.grb02)
         Me.stackPanel1.Controls.Add(Me.grb03)
-        Me.stackPanel1.Location = New System.Drawing.Point(-4468, 123)
+        Me.stackPanel1.Location = New System.Drawing.Point(0, 41)
         Me.stackPanel1.Name = "stackPanel1"
-        Me.stackPanel1.Size = New System.Drawing.Size(3981, 710)
+        Me.stackPanel1.Size = New System.Drawing.Size(700, 375)
         Me.stackPanel1.TabIndex = 91
         '
         'grb01
@@ -1026,9 +1026,9 @@ Partial Class FrmCos08
         Me.grb01.Controls.Add(Me.Label7)
         Me.grb01.Controls.Add(Me.Label13)
         Me.grb01.Controls.Add(Me.Panel30)
-        Me.grb01.Location = New System.Drawing.Point(-4471, 103)
+        Me.grb01.Location = New System.Drawing.Point(3, 3)
         Me.grb01.Name = "grb01"
-        Me.grb01.Size = New System.Drawing.Size(939, 117)
+        Me.grb01.Size = New System.Drawing.Size(690, 70)
         Me.grb01.TabIndex = 0
         Me.grb01.TabStop = False
         '
@@ -1038,7 +1038,7 @@ Partial Class FrmCos08
         Me.Label18.BackColor = System.Drawing.Color.Transparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label18.Location = New System.Drawing.Point(-1481, -653)
+        Me.Label18.Location = New System.Drawing.Point(330, 45)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(111, 12)
         Me.Label18.TabIndex = 34
@@ -1051,9 +1051,9 @@ Partial Class FrmCos08
         Me.cmbFolioFin.DisplayMember = "folio"
         Me.cmbFolioFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbFolioFin.FormattingEnabled = True
-        Me.cmbFolioFin.Location = New System.Drawing.Point(-3198, -3994)
+        Me.cmbFolioFin.Location = New System.Drawing.Point(455, 42)
         Me.cmbFolioFin.Name = "cmbFolioFin"
-        Me.cmbFolioFin.Size = New System.Drawing.Size(5006, 23)
+        Me.cmbFolioFin.Size = New System.Drawing.Size(180, 23)
         Me.cmbFolioFin.TabIndex = 57
         '
         'Label19
@@ -1062,7 +1062,7 @@ Partial Class FrmCos08
         Me.Label19.BackColor = System.Drawing.Color.Transparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label19.Location = New System.Drawing.Point(-1639, -598)
+        Me.Label19.Location = New System.Drawing.Point(410, 45)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(379, 13)
         Me.Label19.TabIndex = 35
@@ -1074,9 +1074,9 @@ Partial Class FrmCos08
         Me.cmbFolioInicio.DisplayMember = "folio"
         Me.cmbFolioInicio.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbFolioInicio.FormattingEnabled = True
-        Me.cmbFolioInicio.Location = New System.Drawing.Point(-8362, -578)
+        Me.cmbFolioInicio.Location = New System.Drawing.Point(140, 42)
         Me.cmbFolioInicio.Name = "cmbFolioInicio"
-        Me.cmbFolioInicio.Size = New System.Drawing.Size(2747, 23)
+        Me.cmbFolioInicio.Size = New System.Drawing.Size(180, 23)
         Me.cmbFolioInicio.TabIndex = 22
         '
         'Label7
@@ -1085,7 +1085,7 @@ Partial Class FrmCos08
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label7.Location = New System.Drawing.Point(7412, -8329)
+        Me.Label7.Location = New System.Drawing.Point(10, 45)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(98, 13)
         Me.Label7.TabIndex = 31
@@ -1097,7 +1097,7 @@ Partial Class FrmCos08
         Me.Label13.BackColor = System.Drawing.Color.Transparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label13.Location = New System.Drawing.Point(7776, -7837)
+        Me.Label13.Location = New System.Drawing.Point(95, 45)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(515, 13)
         Me.Label13.TabIndex = 29
@@ -1111,9 +1111,9 @@ Partial Class FrmCos08
         Me.Panel30.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel30.Controls.Add(Me.ptbOpc1)
         Me.Panel30.Controls.Add(Me.rdbFolio)
-        Me.Panel30.Location = New System.Drawing.Point(7110, 0)
+        Me.Panel30.Location = New System.Drawing.Point(5, 12)
         Me.Panel30.Name = "Panel30"
-        Me.Panel30.Size = New System.Drawing.Size(5014, 34)
+        Me.Panel30.Size = New System.Drawing.Size(300, 22)
         Me.Panel30.TabIndex = 0
         '
         'ptbOpc1
@@ -1121,9 +1121,9 @@ Partial Class FrmCos08
         Me.ptbOpc1.BackColor = System.Drawing.Color.Transparent
         Me.ptbOpc1.Image = My.Resources.Resources.ExpanderDown
         Me.ptbOpc1.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ptbOpc1.Location = New System.Drawing.Point(-4921, 1137)
+        Me.ptbOpc1.Location = New System.Drawing.Point(0, 0)
         Me.ptbOpc1.Name = "ptbOpc1"
-        Me.ptbOpc1.Size = New System.Drawing.Size(125, 88)
+        Me.ptbOpc1.Size = New System.Drawing.Size(20, 20)
         Me.ptbOpc1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
         Me.ptbOpc1.TabIndex = 52
         Me.ptbOpc1.TabStop = False
@@ -1134,7 +1134,7 @@ Partial Class FrmCos08
         Me.rdbFolio.BackColor = System.Drawing.Color.Transparent
         Me.rdbFolio.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFolio.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFolio.Location = New System.Drawing.Point(7802, 1)
+        Me.rdbFolio.Location = New System.Drawing.Point(25, 3)
         Me.rdbFolio.Name = "rdbFolio"
         Me.rdbFolio.Size = New System.Drawing.Size(135, 16)
         Me.rdbFolio.TabIndex = 21
@@ -1149,9 +1149,9 @@ Partial Class FrmCos08
         Me.grb02.Controls.Add(Me.dtpFechaF)
         Me.grb02.Controls.Add(Me.dtpFechaI)
         Me.grb02.Controls.Add(Me.Panel31)
-        Me.grb02.Location = New System.Drawing.Point(3, 226)
+        Me.grb02.Location = New System.Drawing.Point(3, 76)
         Me.grb02.Name = "grb02"
-        Me.grb02.Size = New System.Drawing.Size(938, 102)
+        Me.grb02.Size = New System.Drawing.Size(690, 70)
         Me.grb02.TabIndex = 0
         Me.grb02.TabStop = False
         '
@@ -1161,7 +1161,7 @@ Partial Class FrmCos08
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label21.Location = New System.Drawing.Point(-1635, 1867)
+        Me.Label21.Location = New System.Drawing.Point(230, 45)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(67, 13)
         Me.Label21.TabIndex = 14
@@ -1173,7 +1173,7 @@ Partial Class FrmCos08
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label20.Location = New System.Drawing.Point(4219, 7240)
+        Me.Label20.Location = New System.Drawing.Point(10, 45)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(83, 13)
         Me.Label20.TabIndex = 28
@@ -1182,17 +1182,17 @@ Partial Class FrmCos08
         'dtpFechaF
         '
         Me.dtpFechaF.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaF.Location = New System.Drawing.Point(7476, 1863)
+        Me.dtpFechaF.Location = New System.Drawing.Point(300, 42)
         Me.dtpFechaF.Name = "dtpFechaF"
-        Me.dtpFechaF.Size = New System.Drawing.Size(3156, 20)
+        Me.dtpFechaF.Size = New System.Drawing.Size(120, 20)
         Me.dtpFechaF.TabIndex = 19
         '
         'dtpFechaI
         '
         Me.dtpFechaI.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpFechaI.Location = New System.Drawing.Point(-137, 15)
+        Me.dtpFechaI.Location = New System.Drawing.Point(90, 42)
         Me.dtpFechaI.Name = "dtpFechaI"
-        Me.dtpFechaI.Size = New System.Drawing.Size(2990, 20)
+        Me.dtpFechaI.Size = New System.Drawing.Size(120, 20)
         Me.dtpFechaI.TabIndex = 36
         '
         'Panel31
@@ -1203,9 +1203,9 @@ Partial Class FrmCos08
         Me.Panel31.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel31.Controls.Add(Me.rdbFecha)
         Me.Panel31.Controls.Add(Me.ptbOpc2)
-        Me.Panel31.Location = New System.Drawing.Point(-7288, 3017)
+        Me.Panel31.Location = New System.Drawing.Point(5, 12)
         Me.Panel31.Name = "Panel31"
-        Me.Panel31.Size = New System.Drawing.Size(6166, 29)
+        Me.Panel31.Size = New System.Drawing.Size(300, 22)
         Me.Panel31.TabIndex = 1
         '
         'rdbFecha
@@ -1214,7 +1214,7 @@ Partial Class FrmCos08
         Me.rdbFecha.BackColor = System.Drawing.Color.Transparent
         Me.rdbFecha.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbFecha.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbFecha.Location = New System.Drawing.Point(-7401, 2)
+        Me.rdbFecha.Location = New System.Drawing.Point(25, 3)
         Me.rdbFecha.Name = "rdbFecha"
         Me.rdbFecha.Size = New System.Drawing.Size(158, 16)
         Me.rdbFecha.TabIndex = 22
@@ -1227,9 +1227,9 @@ Partial Class FrmCos08
         Me.ptbOpc2.BackColor = System.Drawing.Color.Transparent
         Me.ptbOpc2.Image = My.Resources.Resources.ExpanderDown
         Me.ptbOpc2.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ptbOpc2.Location = New System.Drawing.Point(3323, 13)
+        Me.ptbOpc2.Location = New System.Drawing.Point(0, 0)
         Me.ptbOpc2.Name = "ptbOpc2"
-        Me.ptbOpc2.Size = New System.Drawing.Size(125, 88)
+        Me.ptbOpc2.Size = New System.Drawing.Size(20, 20)
         Me.ptbOpc2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
         Me.ptbOpc2.TabIndex = 51
         Me.ptbOpc2.TabStop = False
@@ -1243,9 +1243,9 @@ Partial Class FrmCos08
         Me.grb03.Controls.Add(Me.btnAgregaTodo)
         Me.grb03.Controls.Add(Me.btnAgregaUno)
         Me.grb03.Controls.Add(Me.Panel32)
-        Me.grb03.Location = New System.Drawing.Point(-4465, 344)
+        Me.grb03.Location = New System.Drawing.Point(3, 150)
         Me.grb03.Name = "grb03"
-        Me.grb03.Size = New System.Drawing.Size(3145, 232)
+        Me.grb03.Size = New System.Drawing.Size(690, 220)
         Me.grb03.TabIndex = 1
         Me.grb03.TabStop = False
         '
@@ -1276,7 +1276,7 @@ Partial Class FrmCos08
         DataGridViewCellStyle98.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle98.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvDestino.DefaultCellStyle = DataGridViewCellStyle98
-        Me.dgvDestino.Location = New System.Drawing.Point(301, 12)
+        Me.dgvDestino.Location = New System.Drawing.Point(385, 40)
         Me.dgvDestino.Name = "dgvDestino"
         DataGridViewCellStyle99.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle99.BackColor = System.Drawing.SystemColors.Control
@@ -1288,7 +1288,7 @@ Partial Class FrmCos08
         Me.dgvDestino.RowHeadersDefaultCellStyle = DataGridViewCellStyle99
         Me.dgvDestino.RowHeadersVisible = False
         Me.dgvDestino.RowHeadersWidth = 50
-        Me.dgvDestino.Size = New System.Drawing.Size(1376, 212)
+        Me.dgvDestino.Size = New System.Drawing.Size(300, 175)
         Me.dgvDestino.TabIndex = 15
         '
         'DataGridViewTextBoxColumn12
@@ -1336,7 +1336,7 @@ Partial Class FrmCos08
         DataGridViewCellStyle101.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle101.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvFuente.DefaultCellStyle = DataGridViewCellStyle101
-        Me.dgvFuente.Location = New System.Drawing.Point(1, 10)
+        Me.dgvFuente.Location = New System.Drawing.Point(5, 40)
         Me.dgvFuente.Name = "dgvFuente"
         DataGridViewCellStyle102.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle102.BackColor = System.Drawing.SystemColors.Control
@@ -1348,7 +1348,7 @@ Partial Class FrmCos08
         Me.dgvFuente.RowHeadersDefaultCellStyle = DataGridViewCellStyle102
         Me.dgvFuente.RowHeadersVisible = False
         Me.dgvFuente.RowHeadersWidth = 50
-        Me.dgvFuente.Size = New System.Drawing.Size(1490, 214)
+        Me.dgvFuente.Size = New System.Drawing.Size(300, 175)
         Me.dgvFuente.TabIndex = 14
         '
         'DataGridViewTextBoxColumn10
@@ -1372,36 +1372,36 @@ Partial Class FrmCos08
         'btnRegresaTodo
         '
         Me.btnRegresaTodo.Image = CType(resources.GetObject("btnRegresaTodo.Image"), System.Drawing.Image)
-        Me.btnRegresaTodo.Location = New System.Drawing.Point(-3817, -3311)
+        Me.btnRegresaTodo.Location = New System.Drawing.Point(315, 165)
         Me.btnRegresaTodo.Name = "btnRegresaTodo"
-        Me.btnRegresaTodo.Size = New System.Drawing.Size(82, 43)
+        Me.btnRegresaTodo.Size = New System.Drawing.Size(60, 30)
         Me.btnRegresaTodo.TabIndex = 22
         Me.btnRegresaTodo.UseVisualStyleBackColor = True
         '
         'btnRegresaUno
         '
         Me.btnRegresaUno.Image = CType(resources.GetObject("btnRegresaUno.Image"), System.Drawing.Image)
-        Me.btnRegresaUno.Location = New System.Drawing.Point(-4500, -2048)
+        Me.btnRegresaUno.Location = New System.Drawing.Point(315, 130)
         Me.btnRegresaUno.Name = "btnRegresaUno"
-        Me.btnRegresaUno.Size = New System.Drawing.Size(81, 40)
+        Me.btnRegresaUno.Size = New System.Drawing.Size(60, 30)
         Me.btnRegresaUno.TabIndex = 17
         Me.btnRegresaUno.UseVisualStyleBackColor = True
         '
         'btnAgregaTodo
         '
         Me.btnAgregaTodo.Image = CType(resources.GetObject("btnAgregaTodo.Image"), System.Drawing.Image)
-        Me.btnAgregaTodo.Location = New System.Drawing.Point(4799, -4131)
+        Me.btnAgregaTodo.Location = New System.Drawing.Point(315, 95)
         Me.btnAgregaTodo.Name = "btnAgregaTodo"
-        Me.btnAgregaTodo.Size = New System.Drawing.Size(82, 43)
+        Me.btnAgregaTodo.Size = New System.Drawing.Size(60, 30)
         Me.btnAgregaTodo.TabIndex = 20
         Me.btnAgregaTodo.UseVisualStyleBackColor = True
         '
         'btnAgregaUno
         '
         Me.btnAgregaUno.Image = CType(resources.GetObject("btnAgregaUno.Image"), System.Drawing.Image)
-        Me.btnAgregaUno.Location = New System.Drawing.Point(38, 57)
+        Me.btnAgregaUno.Location = New System.Drawing.Point(315, 60)
         Me.btnAgregaUno.Name = "btnAgregaUno"
-        Me.btnAgregaUno.Size = New System.Drawing.Size(81, 40)
+        Me.btnAgregaUno.Size = New System.Drawing.Size(60, 30)
         Me.btnAgregaUno.TabIndex = 18
         Me.btnAgregaUno.UseVisualStyleBackColor = True
         '
@@ -1413,9 +1413,9 @@ Partial Class FrmCos08
         Me.Panel32.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel32.Controls.Add(Me.ptbOpc3)
         Me.Panel32.Controls.Add(Me.rdbLibre)
-        Me.Panel32.Location = New System.Drawing.Point(76738, 4082)
+        Me.Panel32.Location = New System.Drawing.Point(5, 12)
         Me.Panel32.Name = "Panel32"
-        Me.Panel32.Size = New System.Drawing.Size(5012, 38)
+        Me.Panel32.Size = New System.Drawing.Size(300, 22)
         Me.Panel32.TabIndex = 1
         '
         'ptbOpc3
@@ -1423,9 +1423,9 @@ Partial Class FrmCos08
         Me.ptbOpc3.BackColor = System.Drawing.Color.Transparent
         Me.ptbOpc3.Image = My.Resources.Resources.ExpanderDown
         Me.ptbOpc3.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ptbOpc3.Location = New System.Drawing.Point(8641, 0)
+        Me.ptbOpc3.Location = New System.Drawing.Point(0, 0)
         Me.ptbOpc3.Name = "ptbOpc3"
-        Me.ptbOpc3.Size = New System.Drawing.Size(125, 88)
+        Me.ptbOpc3.Size = New System.Drawing.Size(20, 20)
         Me.ptbOpc3.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
         Me.ptbOpc3.TabIndex = 52
         Me.ptbOpc3.TabStop = False
@@ -1436,7 +1436,7 @@ Partial Class FrmCos08
         Me.rdbLibre.BackColor = System.Drawing.Color.Transparent
         Me.rdbLibre.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.rdbLibre.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.rdbLibre.Location = New System.Drawing.Point(-4791, -5469)
+        Me.rdbLibre.Location = New System.Drawing.Point(25, 3)
         Me.rdbLibre.Name = "rdbLibre"
         Me.rdbLibre.Size = New System.Drawing.Size(134, 16)
         Me.rdbLibre.TabIndex = 3
@@ -1453,7 +1453,7 @@ Partial Class FrmCos08
         Me.Panel13.Controls.Add(Me.ToolStrip6)
         Me.Panel13.Location = New System.Drawing.Point(0, 1)
         Me.Panel13.Name = "Panel13"
-        Me.Panel13.Size = New System.Drawing.Size(4189, 40)
+        Me.Panel13.Size = New System.Drawing.Size(700, 40)
         Me.Panel13.TabIndex = 90
         '
         'Label47
@@ -1461,9 +1461,9 @@ Partial Class FrmCos08
         Me.Label47.BackColor = System.Drawing.Color.Transparent
         Me.Label47.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label47.ForeColor = System.Drawing.Color.DarkGoldenrod
-        Me.Label47.Location = New System.Drawing.Point(11107, 6750)
+        Me.Label47.Location = New System.Drawing.Point(300, 10)
         Me.Label47.Name = "Label47"
-        Me.Label47.Size = New System.Drawing.Size(4893, 959)
+        Me.Label47.Size = New System.Drawing.Size(390, 20)
         Me.Label47.TabIndex = 37
         Me.Label47.Text = "Órdenes de  producción a Prorratear"
         Me.Label47.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -1473,10 +1473,10 @@ Partial Class FrmCos08
         Me.ToolStrip6.BackColor = System.Drawing.Color.Transparent
         Me.ToolStrip6.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.ToolStrip6.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbAceptarMovEnl, Me.tsbCancelarMovEnl, Me.ToolStripSeparator2})
-        Me.ToolStrip6.Location = New System.Drawing.Point(4227, -37)
+        Me.ToolStrip6.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip6.Name = "ToolStrip6"
         Me.ToolStrip6.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
-        Me.ToolStrip6.Size = New System.Drawing.Size(2362, 41)
+        Me.ToolStrip6.Size = New System.Drawing.Size(290, 40)
         Me.ToolStrip6.TabIndex = 38
         Me.ToolStrip6.Text = "ToolStrip6"
         '
@@ -1597,9 +1597,9 @@ Partial Class FrmCos08
         Me.pnlProrra.Controls.Add(Me.txtFolio)
         Me.pnlProrra.Controls.Add(Me.Label14)
         Me.pnlProrra.Controls.Add(Me.dgvConsulta)
-        Me.pnlProrra.Location = New System.Drawing.Point(73, 6520)
+        Me.pnlProrra.Location = New System.Drawing.Point(20, 120)
         Me.pnlProrra.Name = "pnlProrra"
-        Me.pnlProrra.Size = New System.Drawing.Size(7864, 851)
+        Me.pnlProrra.Size = New System.Drawing.Size(900, 400)
         Me.pnlProrra.TabIndex = 71
         Me.pnlProrra.Visible = False
         '
@@ -1609,9 +1609,9 @@ Partial Class FrmCos08
         Me.lblImporte.BackColor = System.Drawing.Color.Transparent
         Me.lblImporte.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblImporte.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.lblImporte.Location = New System.Drawing.Point(1831, -4796)
+        Me.lblImporte.Location = New System.Drawing.Point(450, 15)
         Me.lblImporte.Name = "lblImporte"
-        Me.lblImporte.Size = New System.Drawing.Size(377, 29)
+        Me.lblImporte.Size = New System.Drawing.Size(150, 20)
         Me.lblImporte.TabIndex = 34
         '
         'Label15
@@ -1620,9 +1620,9 @@ Partial Class FrmCos08
         Me.Label15.BackColor = System.Drawing.Color.Transparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label15.Location = New System.Drawing.Point(-858, -8442)
+        Me.Label15.Location = New System.Drawing.Point(300, 15)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(527, 29)
+        Me.Label15.Size = New System.Drawing.Size(150, 20)
         Me.Label15.TabIndex = 33
         Me.Label15.Text = "Importe a Prorratear"
         '
@@ -1630,9 +1630,9 @@ Partial Class FrmCos08
         '
         Me.Button4.Image = My.Resources.Resources.cross
         Me.Button4.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button4.Location = New System.Drawing.Point(-3680, 1548)
+        Me.Button4.Location = New System.Drawing.Point(790, 10)
         Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(163, 37)
+        Me.Button4.Size = New System.Drawing.Size(90, 28)
         Me.Button4.TabIndex = 32
         Me.Button4.Text = "Cancelar"
         Me.Button4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1642,9 +1642,9 @@ Partial Class FrmCos08
         '
         Me.btnProd.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProd.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnProd.Location = New System.Drawing.Point(7339, -7017)
+        Me.btnProd.Location = New System.Drawing.Point(235, 11)
         Me.btnProd.Name = "btnProd"
-        Me.btnProd.Size = New System.Drawing.Size(163, 32)
+        Me.btnProd.Size = New System.Drawing.Size(40, 24)
         Me.btnProd.TabIndex = 31
         Me.btnProd.Text = "F3"
         Me.btnProd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -1655,9 +1655,9 @@ Partial Class FrmCos08
         Me.txtFolio.BackColor = System.Drawing.SystemColors.Control
         Me.txtFolio.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtFolio.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtFolio.Location = New System.Drawing.Point(2133, -4218)
+        Me.txtFolio.Location = New System.Drawing.Point(80, 12)
         Me.txtFolio.Name = "txtFolio"
-        Me.txtFolio.Size = New System.Drawing.Size(253, 22)
+        Me.txtFolio.Size = New System.Drawing.Size(150, 22)
         Me.txtFolio.TabIndex = 30
         '
         'Label14
@@ -1665,7 +1665,7 @@ Partial Class FrmCos08
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.Color.Transparent
         Me.Label14.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label14.Location = New System.Drawing.Point(1899, 1893)
+        Me.Label14.Location = New System.Drawing.Point(10, 15)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(61, 13)
         Me.Label14.TabIndex = 25
@@ -1697,7 +1697,7 @@ Partial Class FrmCos08
         DataGridViewCellStyle88.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle88.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvConsulta.DefaultCellStyle = DataGridViewCellStyle88
-        Me.dgvConsulta.Location = New System.Drawing.Point(12, 78)
+        Me.dgvConsulta.Location = New System.Drawing.Point(10, 45)
         Me.dgvConsulta.Name = "dgvConsulta"
         DataGridViewCellStyle89.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle89.BackColor = System.Drawing.SystemColors.Control
@@ -1709,7 +1709,7 @@ Partial Class FrmCos08
         Me.dgvConsulta.RowHeadersDefaultCellStyle = DataGridViewCellStyle89
         Me.dgvConsulta.RowHeadersVisible = False
         Me.dgvConsulta.RowHeadersWidth = 50
-        Me.dgvConsulta.Size = New System.Drawing.Size(13824, 12584)
+        Me.dgvConsulta.Size = New System.Drawing.Size(880, 345)
         Me.dgvConsulta.TabIndex = 16
         '
         'DataGridViewTextBoxColumn14
@@ -1813,7 +1813,7 @@ Partial Class FrmCos08
         DataGridViewCellStyle97.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle97.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvBitacora.DefaultCellStyle = DataGridViewCellStyle97
-        Me.dgvBitacora.Location = New System.Drawing.Point(4601, 8664)
+        Me.dgvBitacora.Location = New System.Drawing.Point(5, 68)
         Me.dgvBitacora.Name = "dgvBitacora"
         Me.dgvBitacora.ReadOnly = True
         DataGridViewCellStyle110.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
@@ -1826,7 +1826,7 @@ Partial Class FrmCos08
         Me.dgvBitacora.RowHeadersDefaultCellStyle = DataGridViewCellStyle110
         Me.dgvBitacora.RowHeadersVisible = False
         Me.dgvBitacora.RowHeadersWidth = 105
-        Me.dgvBitacora.Size = New System.Drawing.Size(21887, 11519)
+        Me.dgvBitacora.Size = New System.Drawing.Size(945, 540)
         Me.dgvBitacora.TabIndex = 72
         Me.dgvBitacora.Visible = False
         '
@@ -1899,7 +1899,7 @@ Partial Class FrmCos08
         Me.pnlPwd.Controls.Add(Me.btnConcep)
         Me.pnlPwd.Controls.Add(Me.Label91)
         Me.pnlPwd.Controls.Add(Me.txtClave)
-        Me.pnlPwd.Location = New System.Drawing.Point(4401, 1044)
+        Me.pnlPwd.Location = New System.Drawing.Point(300, 200)
         Me.pnlPwd.Name = "pnlPwd"
         Me.pnlPwd.Size = New System.Drawing.Size(433, 153)
         Me.pnlPwd.TabIndex = 86
@@ -1913,9 +1913,9 @@ Partial Class FrmCos08
         Me.pnlPwdCancelar.ForeColor = System.Drawing.SystemColors.WindowText
         Me.pnlPwdCancelar.Image = My.Resources.Resources.cross
         Me.pnlPwdCancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.pnlPwdCancelar.Location = New System.Drawing.Point(3295, 1)
+        Me.pnlPwdCancelar.Location = New System.Drawing.Point(310, 100)
         Me.pnlPwdCancelar.Name = "pnlPwdCancelar"
-        Me.pnlPwdCancelar.Size = New System.Drawing.Size(1421, 42)
+        Me.pnlPwdCancelar.Size = New System.Drawing.Size(100, 35)
         Me.pnlPwdCancelar.TabIndex = 12
         Me.pnlPwdCancelar.Text = "Cancelar"
         Me.pnlPwdCancelar.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -1929,9 +1929,9 @@ Partial Class FrmCos08
         Me.btnPwdAceptar.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnPwdAceptar.Image = My.Resources.Resources.tick
         Me.btnPwdAceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnPwdAceptar.Location = New System.Drawing.Point(-3701, 1)
+        Me.btnPwdAceptar.Location = New System.Drawing.Point(200, 100)
         Me.btnPwdAceptar.Name = "btnPwdAceptar"
-        Me.btnPwdAceptar.Size = New System.Drawing.Size(1444, 112)
+        Me.btnPwdAceptar.Size = New System.Drawing.Size(100, 35)
         Me.btnPwdAceptar.TabIndex = 11
         Me.btnPwdAceptar.Text = "Aceptar"
         Me.btnPwdAceptar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1941,10 +1941,10 @@ Partial Class FrmCos08
         '
         Me.txtClave2.BackColor = System.Drawing.Color.WhiteSmoke
         Me.txtClave2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtClave2.Location = New System.Drawing.Point(3194, -4816)
+        Me.txtClave2.Location = New System.Drawing.Point(20, 70)
         Me.txtClave2.MaxLength = 20
         Me.txtClave2.Name = "txtClave2"
-        Me.txtClave2.Size = New System.Drawing.Size(1502, 20)
+        Me.txtClave2.Size = New System.Drawing.Size(380, 20)
         Me.txtClave2.TabIndex = 18
         Me.txtClave2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtClave2.Visible = False
@@ -1956,9 +1956,9 @@ Partial Class FrmCos08
         Me.btnConcep.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnConcep.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnConcep.Image = My.Resources.Resources.ojo1
-        Me.btnConcep.Location = New System.Drawing.Point(-1523, -721)
+        Me.btnConcep.Location = New System.Drawing.Point(20, 100)
         Me.btnConcep.Name = "btnConcep"
-        Me.btnConcep.Size = New System.Drawing.Size(1421, 41)
+        Me.btnConcep.Size = New System.Drawing.Size(40, 30)
         Me.btnConcep.TabIndex = 14
         Me.btnConcep.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnConcep.UseVisualStyleBackColor = False
@@ -1967,7 +1967,7 @@ Partial Class FrmCos08
         '
         Me.Label91.AutoSize = True
         Me.Label91.BackColor = System.Drawing.Color.Transparent
-        Me.Label91.Location = New System.Drawing.Point(-1859, 1870)
+        Me.Label91.Location = New System.Drawing.Point(20, 20)
         Me.Label91.Name = "Label91"
         Me.Label91.Size = New System.Drawing.Size(121, 13)
         Me.Label91.TabIndex = 8
@@ -1977,27 +1977,27 @@ Partial Class FrmCos08
         '
         Me.txtClave.BackColor = System.Drawing.Color.WhiteSmoke
         Me.txtClave.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtClave.Location = New System.Drawing.Point(3173, -4230)
+        Me.txtClave.Location = New System.Drawing.Point(20, 45)
         Me.txtClave.MaxLength = 15
         Me.txtClave.Name = "txtClave"
         Me.txtClave.PasswordChar = ChrW(10)
-        Me.txtClave.Size = New System.Drawing.Size(1512, 22)
+        Me.txtClave.Size = New System.Drawing.Size(380, 22)
         Me.txtClave.TabIndex = 9
         Me.txtClave.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'Panel52
         '
         Me.Panel52.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel52.Location = New System.Drawing.Point(111, 63)
+        Me.Panel52.Location = New System.Drawing.Point(0, 90)
         Me.Panel52.Name = "Panel52"
-        Me.Panel52.Size = New System.Drawing.Size(6220, 1)
+        Me.Panel52.Size = New System.Drawing.Size(433, 1)
         Me.Panel52.TabIndex = 68
         '
         'FrmCos08
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(13076, 6205)
+        Me.ClientSize = New System.Drawing.Size(960, 640)
         Me.Controls.Add(Me.pnlPwd)
         Me.Controls.Add(Me.dgvBitacora)
         Me.Controls.Add(Me.pnlProrra)

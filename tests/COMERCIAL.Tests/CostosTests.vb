@@ -323,6 +323,46 @@ Public Class CostosTests
         BorraEstructura()
     End Sub
 
+    ' Trabajo (Simulador, Hoj. Indirecto): sin procesos la condición no elige ninguno (antes la hoja
+    ' terminaba el programa); tras Calcular elige el proceso P9744 y FrmCos06 arma un grupo por
+    ' centro de costo activo con el producto y su cantidad.
+    <Fact>
+    Public Sub HojaDeIndirectosArmaUnGrupoPorCentro()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
+        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) SELECT 'CC9744', 'CENTRO 9744', id_pross, 1, 0, 0 FROM procesos WHERE clave = 'P9744'")
+        Using nuevo As New FrmCos01
+            Assert.Equal("1=0", nuevo.trataCad())
+        End Using
+        Dim avisos As New List(Of String)
+        Dim sim As FrmCos01 = Global.COMERCIAL.My.MyProject.Forms.FrmCos01
+        Using t As Timer = CierraAvisos(avisos)
+            sim.Show()
+            sim.txtCodigoP.Text = "PT9744"
+            sim.txtCodigoP.Focus()
+            sim.txtCantidad.Focus()
+            sim.txtCantidad.Text = "100"
+            sim.TsbCalcular.PerformClick()
+            Assert.Equal("procesos.clave='P9744'", sim.trataCad())
+            Using frm As New FrmCos06
+                frm.Show()
+                Dim textos As New List(Of String)
+                Dim junta As Action(Of Control) = Nothing
+                junta = Sub(c As Control)
+                            textos.Add(c.Text)
+                            For Each h As Control In c.Controls : junta(h) : Next
+                        End Sub
+                junta(frm)
+                Assert.Contains("CC9744 CENTRO 9744", textos)
+            End Using
+            sim.Close()
+        End Using
+        Assert.Empty(avisos)
+        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
+        BorraEstructura()
+    End Sub
+
     ' Folio 9740 de distribución: un servicio (9742) repartido a la orden OP9740 del producto 9740,
     ' cuya entrada (movimiento 9740, documento 9740) costó 1500 capturado.
     Private Shared Sub SiembraDistribucion(estadoContable As Integer)

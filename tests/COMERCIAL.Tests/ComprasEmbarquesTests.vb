@@ -37,6 +37,41 @@ Public Class ComprasEmbarquesTests
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
     End Sub
 
+    ' Dos unidades guardadas una tras otra quedan en la rejilla, y Salir después de guardar cierra
+    ' sin error.
+    <Fact>
+    Public Sub DosUnidadesGuardadasSeListanYSalirCierra()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM cat_unidades WHERE Unidad IN (@p0,@p1)", 9135, 9136)
+        Dim estado As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=30").Rows.Count = 0
+        If estado Then Sql("INSERT INTO tblconceptostk VALUES (1, 'D', 'Disponible', 'Embarques', 30, 0)")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos)
+                Dim frm As New FrmEmb03
+                frm.Show()
+                For Each unidad As Integer In {9135, 9136}
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "txtIdTrans"), TextBox).Text = unidad.ToString
+                    CType(Campo(frm, "txtTrans"), TextBox).Text = "Unidad " & unidad
+                    CType(Campo(frm, "txtPlacas"), TextBox).Text = "PL-" & unidad
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                Next
+                Dim rejilla As DataGridView = CType(Campo(frm, "dgvTransportes"), DataGridView)
+                Dim unidades = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("unidad").Value.ToString.Trim).ToList()
+                Assert.Contains("9135", unidades)
+                Assert.Contains("9136", unidades)
+                frm.Close()
+                Pausa(0.5)
+                Assert.True(frm.IsDisposed)
+            End Using
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM cat_unidades WHERE Unidad IN (@p0,@p1)", 9135, 9136)
+            If estado Then Sql("DELETE FROM tblconceptostk WHERE ctipodoc=30")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub VerEmbarquesCargaElEmbarqueEscogidoEnLaHoja()
         AbreEmpresaDemo()
@@ -176,6 +211,52 @@ Public Class ComprasEmbarquesTests
         Finally
             OdbConnection.lDatosComp.Clear()
             BorraOrdenDePrueba()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraOrdenManual()
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2)")
+        Sql("DELETE FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2")
+    End Sub
+
+    ' Órden de compra capturada a mano con el concepto y el proveedor del sembrado: cada partida
+    ' toma el producto de la búsqueda, su precio y cantidad escritos, y Guardar la deja con sus
+    ' dos movimientos en el sistema administrativo.
+    <Fact>
+    Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
+        AbreEmpresaDemo()
+        BorraOrdenManual()
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmCmp01
+                frm.Show()
+                CType(Campo(frm, "TxtCodigo"), TextBox).Text = "P001"
+                Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
+                Assert.Equal("PROVEEDOR DEMO SA DE CV", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
+                Dim compras As DataGridView = CType(Campo(frm, "DgvCompras"), DataGridView)
+                For Each p In {New With {.Codigo = "MP001", .Cantidad = "10", .Precio = "12.5"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = "3.2"}}
+                    If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
+                    Dim fila As Integer = compras.RowCount - 1
+                    compras.CurrentCell = compras.Item(0, fila)
+                    compras.Item(0, fila).Value = p.Codigo
+                    Llama(frm, "obtenerPrd")   ' lo que hace escoger el producto en la búsqueda
+                    compras.Item("Calmacen", fila).Value = "1"
+                    compras.Item("Ccantidad", fila).Value = p.Cantidad
+                    compras.Item("Cprecio", fila).Value = p.Precio
+                    Llama(frm, "calculo", fila)
+                Next
+                Assert.Empty(avisos)
+                Assert.Equal(125.0, CDbl(compras.Item("Cneto", 0).Value))
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
+                Espera(Function() Not lector.IsBusy)
+            End Using
+            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=2 ORDER BY M.CIDPRODUCTO")
+            Assert.Equal(2, mov.Rows.Count)
+            Assert.Equal({10.0, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
+            Assert.Equal(12.5, CDbl(mov.Rows(0)("CPRECIO")))
+        Finally
+            BorraOrdenManual()
         End Try
     End Sub
 
@@ -356,6 +437,109 @@ Public Class ComprasEmbarquesTests
             End Using
         Finally
             BorraOrdenMrp(anterior)
+        End Try
+    End Sub
+
+    ' Pedido 9821 (seguimiento 10) del cliente demo con dos partidas pendientes: 10 de PT001 y 6 de
+    ' MP002, cada una con un lote de la empresa (letra A) en el almacén 1.
+    Private Shared Function SiembraPedidoAEmbarcar() As List(Of String)
+        BorraPedidoAEmbarcar(New List(Of String))
+        Dim agregados As New List(Of String)
+        ' Renglones de configuración que FrmGen08 guarda (validar cajas 15, backorder 44, letra 3).
+        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=15").Rows.Count = 0 Then
+            Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (15,0,'Valida cajas',0,102)") : agregados.Add("15")
+        End If
+        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102").Rows.Count = 0 Then
+            Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (44,0,'Backorder',0,102)") : agregados.Add("44")
+        End If
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then
+            Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'A', 'Identificador de empresa', 1000)") : agregados.Add("3")
+        End If
+        Dim letra As String = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows(0)(0).ToString.Trim
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CTEXTOEXTRA1, CUNIDADESPENDIENTES) VALUES (@p0, 2, 3, '', @p0, 1, 'CLIENTE DEMO SA DE CV', 'OC-9821', 16)", 9821)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CAFECTAEXISTENCIA, CIMPORTEEXTRA2) VALUES (@p0, @p1, 1, 2, 1, 1, 10, 10, 3, 0), (@p2, @p1, 2, 2, 3, 1, 6, 6, 3, 0)", 9821, 9821, 9822)
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 10, 'P', '', 1)", 9821)
+        Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'E9821', 1), ('0', 'E9821', 3)")
+        Sql("INSERT INTO acumuladolotestk (Cidprodu01, Cunidades, lote, Disponible, Cidalmacen) VALUES (1, 50, @p0, 1, 1), (3, 20, @p1, 1, 1)", "9821" & letra & "01", "9821" & letra & "02")
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Camioneta 9821','CM-9821',1,1)", 9821)
+        Return agregados
+    End Function
+
+    Private Shared Sub BorraPedidoAEmbarcar(agregados As List(Of String))
+        For Each folio As DataRow In Sql("SELECT DISTINCT folio FROM mov_embarque WHERE pedido=@p0", 9821).Rows
+            Sql("DELETE FROM doc_embarque WHERE Folio=@p0", folio(0))
+        Next
+        Sql("DELETE FROM mov_embarque WHERE pedido=@p0", 9821)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", 9821)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9821)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='P'", 9821)
+        Sql("DELETE FROM estruc_producto WHERE codigo='E9821'")
+        Sql("DELETE FROM acumuladolotestk WHERE lote LIKE '9821%'")
+        Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9821)
+        If agregados.Contains("15") Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=15")
+        If agregados.Contains("44") Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
+        If agregados.Contains("3") Then Sql("DELETE FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
+    End Sub
+
+    ' Hoja de embarque: escoger el pedido lista sus partidas; cada partida con su lote se agrega y
+    ' Guardar deja la hoja, sus dos movimientos y la existencia del lote rebajada.
+    <Fact>
+    Public Sub HojaDeEmbarqueConDosPartidasSeGuarda()
+        AbreEmpresaDemo()
+        Dim agregados As List(Of String) = SiembraPedidoAEmbarcar()
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
+                hoja.Show()
+                Dim pedidos As DataGridView = CType(Campo(hoja, "dgvDocumento"), DataGridView)
+                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                Dim renglon As DataGridViewRow = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "9821")
+                pedidos.CurrentCell = renglon.Cells(0)
+                Llama(hoja, "dgvDocumento_Click", hoja, EventArgs.Empty)
+                Dim detalle As DataGridView = CType(Campo(hoja, "DgvDetalle"), DataGridView)
+                Pausa(0.5)
+                Assert.Empty(avisos)
+                Assert.Equal(2, detalle.Rows.Count)
+                Assert.Equal("PT001", detalle.Rows(0).Cells(2).Value)
+                Assert.Equal(6.0, CDbl(detalle.Rows(1).Cells(5).Value))
+
+                Dim cantidad As TextBox = CType(Campo(hoja, "txtCantidad"), TextBox)
+                For Each partida As Integer In {0, 1}
+                    detalle.CurrentCell = detalle.Rows(partida).Cells(1)
+                    Llama(hoja, "DgvDetalle_CellClick", hoja, New DataGridViewCellEventArgs(1, partida))
+                    cantidad.Text = {"4", "6"}(partida)
+                    Llama(hoja, "tstAgregar_Click", hoja, EventArgs.Empty)
+                Next
+                Dim embarque As DataGridView = CType(Campo(hoja, "dgvEmbarques"), DataGridView)
+                Assert.True(embarque.Rows.Count = 2, CType(Campo(hoja, "LblInfo"), Label).Text & String.Join("|", avisos))
+
+                Dim folio As String = hoja.txtFolio.Text
+                hoja.TxtCodUni.Text = "9821" : hoja.txtNomUni.Text = "Camioneta 9821" : hoja.TxtElabora.Text = "Eva"
+                Llama(hoja, "tstaceptar_Click", hoja, EventArgs.Empty)
+                Assert.Empty(avisos)
+                Assert.Equal(1, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0 AND Unidad=@p1", CLng(folio), 9821).Rows.Count)
+                Dim movs As DataTable = Sql("SELECT cidprodu01, cantidad, lote, cidalmacen FROM mov_embarque WHERE folio=@p0 AND pedido=@p1 ORDER BY cidprodu01", CLng(folio), 9821)
+                Assert.Equal(2, movs.Rows.Count)
+                Assert.Equal({4.0, 6.0}, {CDbl(movs.Rows(0)("cantidad")), CDbl(movs.Rows(1)("cantidad"))})
+                Assert.StartsWith("9821", movs.Rows(1)("lote").ToString)
+                Assert.Equal(46.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
+
+                ' La hoja guardada se vuelve a ver (Ver embarques) con sus dos partidas.
+                hoja.txtFolio.Text = folio
+                Llama(hoja, "despliega")
+                Assert.Empty(avisos)
+                Assert.Equal({"PT001", "MP002"}, embarque.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Cproducto").Value)).ToArray())
+
+                ' Eliminar borra la hoja y devuelve lo embarcado a los lotes.
+                Using si As Timer = ContestaSi(avisos)
+                    Llama(hoja, "tstElimina_Click", hoja, EventArgs.Empty)
+                End Using
+                Assert.Equal(0, Sql("SELECT folio FROM mov_embarque WHERE folio=@p0", CLng(folio)).Rows.Count)
+                Assert.Equal(0, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0", CLng(folio)).Rows.Count)
+                Assert.Equal(50.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
+            End Using
+        Finally
+            BorraPedidoAEmbarcar(agregados)
         End Try
     End Sub
 End Class

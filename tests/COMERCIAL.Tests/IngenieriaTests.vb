@@ -751,6 +751,8 @@ Public Class IngenieriaTests
         Sql("UPDATE tblconfiguraciontk SET valor = 3 WHERE ident = 26 AND ctipodoc = 120")
         OdbConnection.iDecimalesUnidades = 0
         OdbConnection.sBaseDatos = "CompacWAdmin"
+        ' Como al entrar al programa: sin empresa abierta no se cierra la anterior (ni el SDK del anfitrión).
+        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.PRutaEmpresa = ""
         Dim empresas As New FrmGen001_Empresas
         Try
             empresas.Show()

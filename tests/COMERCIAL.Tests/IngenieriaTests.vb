@@ -658,7 +658,6 @@ Public Class IngenieriaTests
     <Fact>
     Public Sub OperacionElegidaSeModificaConSuEstadoYSeElimina()
         AbreEmpresaDemo()
-        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident = 44 AND ctipodoc = 102").Rows.Count = 0 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Operación integradora', 0, 102)")
         If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 30").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, '1', 'ACTIVO', 30)")
         If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 91").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, 'PROPIO', 'PROPIO', 91)")
         Dim estado As Decimal = CDec(Sql("SELECT MAX(ident) FROM tblconceptostk WHERE ctipodoc = 30").Rows(0)(0))

@@ -172,7 +172,7 @@ Partial Public Class FrmPln03
 
                 For i As Integer = 1 To _DiasCalendario
                     If _ColumnaIni < DgvMapa.Columns.Count Then
-                        If _ColumnaIni = _ColFin + turno Then
+                        If _ColumnaIni <> _ColFin + turno Then
                             If mapa.Item("L_ensamble") = vbTrue Then
                                 DgvMapa.Item(_ColumnaIni, _MaquinaActual).Style.BackColor = Panel10.BackColor
                                 DgvMapa.Item(_ColumnaIni, _MaquinaActual).Style.ForeColor = Color.Transparent

@@ -469,8 +469,8 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: pizarrón electrónico (FrmPln03) con el ciclo "P9700" (lunes a viernes, 3 turnos) y la
-    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga, y Agregar y
-    ' Quitar alargan y acortan la orden un turno (su fin se recalcula desde su inicio).
+    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga y pinta sus seis
+    ' turnos, y Agregar y Quitar alargan y acortan la orden un turno (su fin se recalcula desde su inicio).
     <Fact>
     Public Sub PizarronAlargaYAcortaLaOrdenUnTurno()
         AbreEmpresaDemo()
@@ -494,6 +494,11 @@ Public Class PlaneacionTests
             Espera(Function() Not bw.IsBusy AndAlso mapa.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(1).Value) = "MQ97"))
             Assert.Empty(avisos)
             CType(Campo(frm, "CmbTurno"), ComboBox).SelectedValue = idturno
+            CType(Campo(frm, "dtpMapa"), DateTimePicker).Value = New Date(2030, 1, 7)
+            Llama(frm, "iniciaProceso")
+            Dim fila As DataGridViewRow = mapa.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "MQ97")
+            Dim colores As System.Drawing.Color() = {CType(Campo(frm, "Panel6"), Panel).BackColor, CType(Campo(frm, "Panel11"), Panel).BackColor}
+            Assert.Equal(6, fila.Cells.Cast(Of DataGridViewCell).Count(Function(c) colores.Contains(c.Style.BackColor)))
             Dim fin = Function() Sql("SELECT ffinal, tfinal FROM planea_produccion WHERE ident=@p0", ident).Rows(0)
             frm.GetType().GetField("sOrden", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, "9700-" & ident)
             Llama(frm, "mnuNuevo_Click", frm, EventArgs.Empty)

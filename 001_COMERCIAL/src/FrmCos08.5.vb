@@ -19,11 +19,9 @@ Partial Public Class FrmCos08
 
             cadfolioini = cmbFolioInicio.Text : CadFolioFin = cmbFolioFin.Text
 
-            ' The folio text carries the concept key after the number, and only the part
-            ' before it is kept. If the key is not found, IndexOf gives -1, Substring raises,
-            ' and the Catch shows the message.
-            cadfolioini = NumeroSql(cadfolioini.Substring(0, cadfolioini.IndexOf(vIdConcepto)))
-            CadFolioFin = NumeroSql(CadFolioFin.Substring(0, CadFolioFin.IndexOf(vIdConcepto)))
+            ' The folio text ("9081A->OP") starts with the order number, the part kept.
+            cadfolioini = NumeroSql(Val(cadfolioini))
+            CadFolioFin = NumeroSql(Val(CadFolioFin))
 
             ''validar texto vacío
             If txtImporte.Text = "" Then
@@ -77,9 +75,9 @@ Partial Public Class FrmCos08
                     ' it to month/day/year before CTOD.
                     dts = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',ALLTRIM(STR(orden)+PP.folio)+'->'+ALLTRIM(tipodoc),ALLTRIM(STR(orden)+PP.folio)+'->'+ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)) as folio,ent_prod,ccodigop01,M05.cnombrep01,M05.cidprodu01", "planea_produccion PP inner join MGW10005 M05 on PP.idprodu01=M05.CIDPRODU01 inner join transacciodocto TD on PP.orden=TD.FOLIO", "WHERE seccion=1 and bcierrecos=.F. AND padre='0' and ent_prod>0 and concep='OP' and PP.tipodoc='OP' AND CTOD(SUBSTR(fecha,4,2) + '/' + SUBSTR(fecha,1,2) + '/' + SUBSTR(fecha,7,4)) BETWEEN " & vFechaI.ToString("{^yyyy/MM/dd}") & " and " & vFechaF.ToString("{^yyyy/MM/dd}"), 0).Tables(0)
                 Else
-                    dtOP = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(PP.folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ent_prod,CCODIGOPRODUCTO,M05.CNOMBREPRODUCTO,M05.CIDPRODUCTO", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admDocumentos M08 on PP.orden=M08.CFOLIO", "WHERE seccion=1 and bcierrecos=0 AND padre='0' and ent_prod>0 and CIDDOCUMENTODE=2 and PP.tipodoc='P' and convert(date,M08.CFECHA,103) between '" & vFechaI.ToString("yyyy/MM/dd") & "' and '" & vFechaF.ToString("yyyy/MM/dd") & "'", 0).Tables(0)
+                    dtOP = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(PP.folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ent_prod,M05.CCODIGOPRODUCTO,M05.CNOMBREPRODUCTO,M05.CIDPRODUCTO", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admDocumentos M08 on PP.orden=M08.CFOLIO", "WHERE seccion=1 and bcierrecos=0 AND padre='0' and ent_prod>0 and CIDDOCUMENTODE=2 and PP.tipodoc='P' and convert(date,M08.CFECHA,103) between '" & vFechaI.ToString("yyyy/MM/dd") & "' and '" & vFechaF.ToString("yyyy/MM/dd") & "'", 0).Tables(0)
                     ' Style 103 reads the text in fecha as dd/mm/yyyy.
-                    dts = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(PP.folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ent_prod,CCODIGOPRODUCTO,M05.CNOMBREPRODUCTO,M05.CIDPRODUCTO", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join transacciodocto TD on PP.orden=TD.folio", "WHERE seccion=1 and bcierrecos=0 AND padre='0' and ent_prod>0 and concep='OP' and PP.tipodoc='OP' and CONVERT(date,fecha,103) between '" & vFechaI.ToString("yyyy/MM/dd") & "' and '" & vFechaF.ToString("yyyy/MM/dd") & "'", 0).Tables(0)
+                    dts = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(PP.folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ent_prod,M05.CCODIGOPRODUCTO,M05.CNOMBREPRODUCTO,M05.CIDPRODUCTO", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join transacciodocto TD on PP.orden=TD.folio", "WHERE seccion=1 and bcierrecos=0 AND padre='0' and ent_prod>0 and concep='OP' and PP.tipodoc='OP' and CONVERT(date,fecha,103) between '" & vFechaI.ToString("yyyy/MM/dd") & "' and '" & vFechaF.ToString("yyyy/MM/dd") & "'", 0).Tables(0)
                 End If
                 ' Later code reads these rows by position (0 folio, 2 code, 3 name, 4 product
                 ' id). Both selects must keep the same column order for the merged rows to
@@ -89,7 +87,7 @@ Partial Public Class FrmCos08
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dts = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',ALLTRIM(STR(orden)+folio)+'->'+ALLTRIM(tipodoc),ALLTRIM(STR(orden)+folio)+'->'+ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)) as folio,ent_prod,ccodigop01,mgw10005.cnombrep01,mgw10005.cidprodu01", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.cidprodu01", vCriterio, 0).Tables(0)
                 Else
-                    dts = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ent_prod,CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO", "planea_produccion inner join admProductos M5 on planea_produccion.idprodu01=M5.CIDPRODUCTO", vCriterio, 0).Tables(0)
+                    dts = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio,ent_prod,M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO", "planea_produccion inner join admProductos M5 on planea_produccion.idprodu01=M5.CIDPRODUCTO", vCriterio, 0).Tables(0)
                 End If
 
             End If

@@ -113,7 +113,7 @@ Partial Public Class FrmCos08
                         vSerieDoc = dtsdocs(ii)(4)
                     End If
                     ' Column 4, the share, starts at zero and is filled by the loop below.
-                    ' Columns 1 and 2 are the weights that loop reads, and column 9 keeps the
+                    ' Columns 3 and 2 are the weights that loop reads, and column 9 keeps the
                     ' movement id.
                     Me.dgvProrrateo.Rows.Add(dts(i)(0).ToString.Trim, FormatNumber(CDbl(dtsdocs(ii)(1).ToString.Trim), iNumDecimal), FormatNumber(vCUnidades, iNumDecimal), FormatNumber((dtsdocs(ii)(1).ToString.Trim * vCUnidades), iNumDecimal), FormatNumber(0, iNumDecimal), dts(i)(2).ToString.Trim, dts(i)(3).ToString.Trim, vFolio, vSerieDoc, dtsdocs(ii)(0).ToString.Trim)
                     If rdbCosto.Checked = True Then ''Si es es el rdbCosto, el segunda operación depende del costo capturado (dtsdocs.Rows(ii)(1))
@@ -133,7 +133,7 @@ Partial Public Class FrmCos08
                     ' Under / a text amount and a Double both become Double. A Sumatotal of 0
                     ' gives infinity or NaN here instead of an exception, while a non-numeric
                     ' amount raises InvalidCastException, which the Catch shows.
-                    dgvProrrateo.Item(4, Cont).Value = FormatNumber(((txtImporte.Text / Sumatotal) * CDbl(dgvProrrateo.Item(1, Cont).Value)), iNumDecimal)
+                    dgvProrrateo.Item(4, Cont).Value = FormatNumber(((txtImporte.Text / Sumatotal) * vValor), iNumDecimal)
                 Else
                     dgvProrrateo.Item(4, Cont).Value = FormatNumber(((txtImporte.Text / Sumatotal) * CDbl(dgvProrrateo.Item(2, Cont).Value)), iNumDecimal)
                 End If

@@ -363,6 +363,40 @@ Public Class CostosTests
         BorraEstructura()
     End Sub
 
+    Private Shared Sub BorraOrdenesProrrateo()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9770, 9771)")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9770, 9771)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9770")
+    End Sub
+
+    ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770 y 9771 (10 piezas a 100 y a 300); con
+    ' el rango de folios de una a otra, Aceptar reparte 1000 por costo total: 250 y 750.
+    <Fact>
+    Public Sub ProrrateoReparteElImporteEntreLasOrdenesDelRango()
+        AbreEmpresaDemo()
+        BorraOrdenesProrrateo()
+        SiembraProducto(9770, "PT9770", "PRODUCTO PRORRATEADO")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, seriedoc, tipodoc, seccion, ent_prod, bcierrecos) VALUES ('0', 'O9770', 9770, 9770, '', '', 'OP', 1, 10, 0), ('0', 'O9771', 9770, 9771, '', '', 'OP', 1, 20, 0)")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9770, 32, 10, 1, 1), (9771, 32, 10, 1, 1)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9770, 9770, 32, 9770, 10, 100, '9770->OP'), (9771, 9771, 32, 9770, 10, 300, '9771->OP')")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos08
+            frm.Show()
+            frm.txtImporte.Text = "1000"
+            frm.tsbAgregar.PerformClick()
+            frm.rdbFolio.Checked = True
+            frm.cmbFolioInicio.SelectedItem = "9770->OP"
+            frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9771->OP")
+            frm.tsbAceptarMovEnl.PerformClick()
+            Dim filas = frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).ToList()
+            Assert.Equal({"9770->OP", "9771->OP"}, filas.Select(Function(f) CStr(f.Cells(0).Value)).ToArray())
+            Assert.Equal({250.0, 750.0}, filas.Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
+        End Using
+        Assert.Empty(avisos)
+        BorraOrdenesProrrateo()
+    End Sub
+
     ' Folio 9740 de distribución: un servicio (9742) repartido a la orden OP9740 del producto 9740,
     ' cuya entrada (movimiento 9740, documento 9740) costó 1500 capturado.
     Private Shared Sub SiembraDistribucion(estadoContable As Integer)

@@ -43,8 +43,8 @@ Partial Public Class FrmCos08
 #End Region
 #Region "Eventos Radio Button"
     Private Sub rdbFolio_CheckedChanged(sender As Object, e As EventArgs) Handles rdbFolio.CheckedChanged
-        ' Folio mode enables only the start folio combo, leaving the end combo disabled.
-        If rdbFolio.Checked Then estadoControl(Verdadero, Falso, Falso, Falso, Falso, Falso, Falso, Falso, Falso, Falso)
+        ' Folio mode enables the start and end folio combos.
+        If rdbFolio.Checked Then estadoControl(Verdadero, Verdadero, Falso, Falso, Falso, Falso, Falso, Falso, Falso, Falso)
     End Sub
 
     Private Sub rdbFecha_CheckedChanged(sender As Object, e As EventArgs) Handles rdbFecha.CheckedChanged

@@ -145,7 +145,7 @@ Partial Public Class FrmCos12
                         For i = 0 To dgvServicios.RowCount - 1
                             ' Row 0 is always a service header, so its code picks the price for
                             ' the first group.
-                            If dgvProrrateo.Item(0, 0).Value.ToString.Trim = dgvServicios.Item(IDPRODSERVICIO.Index - 1, i).Value.ToString.Trim Then
+                            If dgvProrrateo.Item(0, 0).Value.ToString.Trim = dgvServicios.Item(0, i).Value.ToString.Trim Then
                                 dWorkPrice = CDbl(dgvServicios.Item(PRECIOPRODSERV.Index, i).Value)
                                 Exit For
                             End If
@@ -196,7 +196,7 @@ Partial Public Class FrmCos12
                                     For iPrecServ = 0 To dgvServicios.RowCount - 1
                                         If Not dgvProrrateo.Item(0, i).Value Is Nothing Then
                                             If dgvProrrateo.Item(0, i).Value.ToString.Trim = dgvServicios.Item(0, iPrecServ).Value.ToString.Trim Then
-                                                dWorkPrice = CDbl(dgvServicios.Item(PRECIOPRODSERV.Index - 1, iPrecServ).Value)
+                                                dWorkPrice = CDbl(dgvServicios.Item(PRECIOPRODSERV.Index, iPrecServ).Value)
                                                 Exit For
                                             End If
                                         End If

@@ -216,11 +216,11 @@ Partial Public Class FrmCos12
         dgvServicios.Rows.Clear()
         If dtConsulta.Rows.Count > 0 Then
             For i As Integer = 0 To dtConsulta.Rows.Count - 1
-                dgvServicios.Rows.Add(dtConsulta(i).Item(2).ToString, dtConsulta(i).Item(1), My.Resources.tick, dtConsulta(i).Item(0), "1", FormatNumber(0, OdbConnection.iDecimalesUnidades))
+                dgvServicios.Rows.Add(dtConsulta(i).Item(0), dtConsulta(i).Item(1), My.Resources.tick, dtConsulta(i).Item(2).ToString, "1", FormatNumber(0, OdbConnection.iDecimalesUnidades))
             Next
             ' Rows(0) exists only in this branch, so focusing the code cell cannot run on an empty
             ' grid.
-            dgvServicios.CurrentCell = dgvServicios.Rows(0).Cells(3)
+            dgvServicios.CurrentCell = dgvServicios.Rows(0).Cells(0)
         Else
             MsgBox("Debes de asignar factor a los servicios", MsgBoxStyle.OkOnly, "LORLEREL i Producción")
         End If

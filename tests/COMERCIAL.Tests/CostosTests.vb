@@ -389,7 +389,7 @@ Public Class CostosTests
             frm.cmbFolioInicio.SelectedItem = "9770->OP"
             frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9771->OP")
             frm.tsbAceptarMovEnl.PerformClick()
-            Dim filas = frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).ToList()
+            Dim filas = frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).OrderBy(Function(f) CStr(f.Cells(0).Value)).ToList()
             Assert.Equal({"9770->OP", "9771->OP"}, filas.Select(Function(f) CStr(f.Cells(0).Value)).ToArray())
             Assert.Equal({250.0, 750.0}, filas.Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
         End Using
@@ -620,6 +620,32 @@ Public Class CostosTests
         End Try
         Assert.Empty(avisos)
         Assert.Equal(7D, CDec(Sql("SELECT costoper3 FROM tblcostoclasif WHERE idproducto = 9750 AND anioperiod = 2030")(0)(0)))
+        BorraCostoClasif()
+    End Sub
+
+    ' Trabajo (FrmCos12, Dist. de Gastos): el servicio 9752 con factor lista su código y su id en
+    ' las columnas que Aceptar lee; sin cantidad a prorratear, Aceptar la pide.
+    <Fact>
+    Public Sub DistribucionDeGastosListaElServicioYPideSuCantidad()
+        AbreEmpresaDemo()
+        BorraCostoClasif()
+        Sql("DELETE FROM tblfactorServ WHERE idservicio = 9752")
+        SiembraProducto(9752, "SV9752", "SERVICIO 9752")
+        Sql("INSERT INTO tblfactorServ (idservicio, idprodu01, factor) VALUES (9752, 9750, 1)")
+        Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, ctipodoc) VALUES (71, 3, 'nivel', 102), (72, 99, 'MP-9751-2_', 102)")
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12
+                            frm.Show()
+                            frm.tsbGenerar.PerformClick()
+                            Dim fila As DataGridViewRow = frm.dgvServicios.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "SV9752")
+                            Assert.Equal("9752", CStr(fila.Cells(3).Value))
+                            frm.ToolStripButton2.PerformClick()
+                        End Using
+                    End Sub)
+        Assert.Contains("Favor de introducir la cantida a prorratear al servicio:SERVICIO 9752", avisos)
+        Sql("DELETE FROM tblfactorServ WHERE idservicio = 9752")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9752")
         BorraCostoClasif()
     End Sub
 

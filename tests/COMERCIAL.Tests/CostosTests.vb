@@ -363,6 +363,40 @@ Public Class CostosTests
         BorraEstructura()
     End Sub
 
+    Private Shared Sub BorraOrdenesProrrateo()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9770, 9771)")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9770, 9771)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9770")
+    End Sub
+
+    ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770 y 9771 (10 piezas a 100 y a 300); con
+    ' el rango de folios de una a otra, Aceptar reparte 1000 por costo total: 250 y 750.
+    <Fact>
+    Public Sub ProrrateoReparteElImporteEntreLasOrdenesDelRango()
+        AbreEmpresaDemo()
+        BorraOrdenesProrrateo()
+        SiembraProducto(9770, "PT9770", "PRODUCTO PRORRATEADO")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, seriedoc, tipodoc, seccion, ent_prod, bcierrecos) VALUES ('0', 'O9770', 9770, 9770, '', '', 'OP', 1, 10, 0), ('0', 'O9771', 9770, 9771, '', '', 'OP', 1, 20, 0)")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9770, 32, 10, 1, 1), (9771, 32, 10, 1, 1)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9770, 9770, 32, 9770, 10, 100, '9770->OP'), (9771, 9771, 32, 9770, 10, 300, '9771->OP')")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos08
+            frm.Show()
+            frm.txtImporte.Text = "1000"
+            frm.tsbAgregar.PerformClick()
+            frm.rdbFolio.Checked = True
+            frm.cmbFolioInicio.SelectedItem = "9770->OP"
+            frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9771->OP")
+            frm.tsbAceptarMovEnl.PerformClick()
+            Dim filas = frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).OrderBy(Function(f) CStr(f.Cells(0).Value)).ToList()
+            Assert.Equal({"9770->OP", "9771->OP"}, filas.Select(Function(f) CStr(f.Cells(0).Value)).ToArray())
+            Assert.Equal({250.0, 750.0}, filas.Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
+        End Using
+        Assert.Empty(avisos)
+        BorraOrdenesProrrateo()
+    End Sub
+
     ' Folio 9740 de distribución: un servicio (9742) repartido a la orden OP9740 del producto 9740,
     ' cuya entrada (movimiento 9740, documento 9740) costó 1500 capturado.
     Private Shared Sub SiembraDistribucion(estadoContable As Integer)
@@ -586,6 +620,32 @@ Public Class CostosTests
         End Try
         Assert.Empty(avisos)
         Assert.Equal(7D, CDec(Sql("SELECT costoper3 FROM tblcostoclasif WHERE idproducto = 9750 AND anioperiod = 2030")(0)(0)))
+        BorraCostoClasif()
+    End Sub
+
+    ' Trabajo (FrmCos12, Dist. de Gastos): el servicio 9752 con factor lista su código y su id en
+    ' las columnas que Aceptar lee; sin cantidad a prorratear, Aceptar la pide.
+    <Fact>
+    Public Sub DistribucionDeGastosListaElServicioYPideSuCantidad()
+        AbreEmpresaDemo()
+        BorraCostoClasif()
+        Sql("DELETE FROM tblfactorServ WHERE idservicio = 9752")
+        SiembraProducto(9752, "SV9752", "SERVICIO 9752")
+        Sql("INSERT INTO tblfactorServ (idservicio, idprodu01, factor) VALUES (9752, 9750, 1)")
+        Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, ctipodoc) VALUES (71, 3, 'nivel', 102), (72, 99, 'MP-9751-2_', 102)")
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12
+                            frm.Show()
+                            frm.tsbGenerar.PerformClick()
+                            Dim fila As DataGridViewRow = frm.dgvServicios.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "SV9752")
+                            Assert.Equal("9752", CStr(fila.Cells(3).Value))
+                            frm.ToolStripButton2.PerformClick()
+                        End Using
+                    End Sub)
+        Assert.Contains("Favor de introducir la cantida a prorratear al servicio:SERVICIO 9752", avisos)
+        Sql("DELETE FROM tblfactorServ WHERE idservicio = 9752")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9752")
         BorraCostoClasif()
     End Sub
 

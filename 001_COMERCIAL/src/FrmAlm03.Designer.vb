@@ -397,19 +397,19 @@ Partial Class FrmAlm03
         Me.txtOrdP.BackColor = System.Drawing.SystemColors.Control
         Me.txtOrdP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtOrdP.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtOrdP.Location = New System.Drawing.Point(15314, 7102)
+        Me.txtOrdP.Location = New System.Drawing.Point(14, 118)
         Me.txtOrdP.MaxLength = 20
         Me.txtOrdP.Name = "txtOrdP"
-        Me.txtOrdP.Size = New System.Drawing.Size(20, 22)
+        Me.txtOrdP.Size = New System.Drawing.Size(120, 22)
         Me.txtOrdP.TabIndex = 4
         '
         'btnFolio
         '
         Me.btnFolio.Image = Global.COMERCIAL.My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnFolio.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnFolio.Location = New System.Drawing.Point(9919, 6875)
+        Me.btnFolio.Location = New System.Drawing.Point(140, 116)
         Me.btnFolio.Name = "btnFolio"
-        Me.btnFolio.Size = New System.Drawing.Size(6, 7)
+        Me.btnFolio.Size = New System.Drawing.Size(26, 27)
         Me.btnFolio.TabIndex = 9
         Me.btnFolio.Text = "F3"
         Me.btnFolio.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -426,9 +426,9 @@ Partial Class FrmAlm03
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(-253264, -85225)
+        Me.Label7.Location = New System.Drawing.Point(14, 100)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(597, 403)
+        Me.Label7.Size = New System.Drawing.Size(74, 13)
         Me.Label7.TabIndex = 12
         Me.Label7.Text = "Folio del Mov."
         '
@@ -445,18 +445,18 @@ Partial Class FrmAlm03
         Me.TxtFecha.BackColor = System.Drawing.SystemColors.Control
         Me.TxtFecha.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TxtFecha.Enabled = False
-        Me.TxtFecha.Location = New System.Drawing.Point(-14815, -37214)
+        Me.TxtFecha.Location = New System.Drawing.Point(14, 173)
         Me.TxtFecha.Multiline = True
         Me.TxtFecha.Name = "TxtFecha"
-        Me.TxtFecha.Size = New System.Drawing.Size(-16574, 196)
+        Me.TxtFecha.Size = New System.Drawing.Size(120, 21)
         Me.TxtFecha.TabIndex = 3
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(-13022, -56135)
+        Me.Label1.Location = New System.Drawing.Point(14, 155)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(619, 408)
+        Me.Label1.Size = New System.Drawing.Size(37, 13)
         Me.Label1.TabIndex = 123
         Me.Label1.Text = "Fecha"
         '

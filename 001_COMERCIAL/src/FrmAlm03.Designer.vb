@@ -84,7 +84,7 @@ Partial Class FrmAlm03
         Me.Panel1.AutoSize = True
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.ToolStrip1)
-        Me.Panel1.Location = New System.Drawing.Point(-100, 5)
+        Me.Panel1.Location = New System.Drawing.Point(0, 5)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(1085, 86)
         Me.Panel1.TabIndex = 1
@@ -163,7 +163,7 @@ Partial Class FrmAlm03
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(-182, 3)
+        Me.pnlMsg.Location = New System.Drawing.Point(2, 328)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(269, 57)
         Me.pnlMsg.TabIndex = 3
@@ -509,8 +509,8 @@ Partial Class FrmAlm03
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.TxtTipo)
-        Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.pnlMsg)
+        Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.Panel1)
         Me.Name = "FrmAlm03"
         Me.Text = "FrmAlm03"

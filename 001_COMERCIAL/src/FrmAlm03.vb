@@ -186,7 +186,7 @@ Public Class FrmAlm03
             End If
 
 
-            iclsConfiguraControl.BuscaF3(TxtTipo, 0, 2, Nothing)
+            iclsConfiguraControl.BuscaF3(TxtTipo, 0, 1, Nothing)
             iclsLlenaControl.limpiarControl(Me, True)
             txtOrdP.Enabled = False
             TxtTipo.Text = FrmGen002_Busquedas.GDescripcion
@@ -240,7 +240,7 @@ Public Class FrmAlm03
                     OdbConnection.GCondicion = "WHERE Mgw10008.CIDCONCEPTODOCUMENTO = " & idMov1 & " AND Cfecha Between '" & fecha1.ToString("yyyyMMdd") & "' AND '" & fecha2.ToString("yyyyMMdd") & "' AND "
                 End If
 
-                iclsConfiguraControl.BuscaF3(txtOrdP, 0, 2, Nothing)
+                iclsConfiguraControl.BuscaF3(txtOrdP, 0, 1, Nothing)
                 If FrmGen002_Busquedas.GCodigo <> "" Then
                     txtOrdP.Text = FrmGen002_Busquedas.GCodigo
                     idDocto = CLng(FrmGen002_Busquedas.Gidentificador)
@@ -271,31 +271,32 @@ Public Class FrmAlm03
         Dim registros As DataTable
         Dim ri As Integer
         If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
-            registros = iclsDevuelveDts.DevuelveDTS("M5.Ccodigop01,M5.Cnombrep01,M3.Cidalmacen,M3.Ccodigoa01,M3.Cnombrea01,M10.CUnidades,M10.Ctextoex01,M10.Cidmovim01,M5.Cidprodu01,M10.Cimporte03,M10.Ctextoex02,M10.Cimporte03", "Mgw10008 as M8 INNER JOIN Mgw10010 as M10 ON M8.Ciddocum01=M10.Ciddocum01 INNER JOIN Mgw10005 as M5 ON M10.Cidprodu01=M5.Cidprodu01 INNER JOIN Mgw10003 as M3 ON M10.Cidalmacen=M3.Cidalmacen", "WHERE M8.Ciddocum01=" & idDocto, 4).Tables(1)
+            registros = iclsDevuelveDts.DevuelveDTS("M5.Ccodigop01,M5.Cnombrep01,M3.Cidalmacen,M3.Ccodigoa01,M3.Cnombrea01,M10.CUnidades,M10.Ctextoex01,M10.Cidmovim01,M5.Cidprodu01,M10.Cimporte03,M10.Ctextoex02,M10.Cimporte03", "Mgw10008 as M8 INNER JOIN Mgw10010 as M10 ON M8.Ciddocum01=M10.Ciddocum01 INNER JOIN Mgw10005 as M5 ON M10.Cidprodu01=M5.Cidprodu01 INNER JOIN Mgw10003 as M3 ON M10.Cidalmacen=M3.Cidalmacen", "WHERE M8.Ciddocum01=" & idDocto, 4).Tables(0)
         Else
-            registros = iclsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M3.Cidalmacen,M3.CCODIGOALMACEN,M3.CNOMBREALMACEN,M10.CUnidades,M10.CTEXTOEXTRA1,M10.CIDMOVIMIENTO,M5.CIDPRODUCTO,M10.CIMPORTEEXTRA3,M10.CTEXTOEXTRA2,M10.CIMPORTEEXTRA3", "admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO INNER JOIN admProductos M5 ON M10.CIDPRODUCTO=M5.CIDPRODUCTO INNER JOIN admAlmacenes M3 ON M10.Cidalmacen=M3.Cidalmacen", "WHERE M8.CIDDOCUMENTO=" & idDocto, 1).Tables(1)
+            registros = iclsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M3.Cidalmacen,M3.CCODIGOALMACEN,M3.CNOMBREALMACEN,M10.CUnidades,M10.CTEXTOEXTRA1,M10.CIDMOVIMIENTO,M5.CIDPRODUCTO,M10.CIMPORTEEXTRA3,M10.CTEXTOEXTRA2,M10.CIMPORTEEXTRA3", "admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO INNER JOIN admProductos M5 ON M10.CIDPRODUCTO=M5.CIDPRODUCTO INNER JOIN admAlmacenes M3 ON M10.Cidalmacen=M3.Cidalmacen", "WHERE M8.CIDDOCUMENTO=" & idDocto, 1).Tables(0)
         End If
         ri = 0
         DgvMovAlmacen.Rows.Clear()
         For Each item As DataRow In registros.AsEnumerable
             DgvMovAlmacen.Rows.Add()
-            DgvMovAlmacen(0, ri).Value = Trim(item(3))
-            DgvMovAlmacen(1, ri).Value = Trim(item(4))
-            DgvMovAlmacen(2, ri).Value = Trim(item(5))
-            DgvMovAlmacen(3, ri).Value = Trim(item(6))
-            DgvMovAlmacen(4, ri).Value = Trim(item(8)) & "-->" & item(9)
+            DgvMovAlmacen(0, ri).Value = Trim(item(0))
+            DgvMovAlmacen(1, ri).Value = Trim(item(1))
+            DgvMovAlmacen(2, ri).Value = Trim(item(4))
+            DgvMovAlmacen(3, ri).Value = Trim(item(5))
+            DgvMovAlmacen(4, ri).Value = Trim(item(6)) & "-->" & item(9)
             Dim pro As String = Nothing
             If OdbConnection.tipoMovimiento = "EntradaPT" Or OdbConnection.tipoMovimiento = "salidaPT" Then
-                pro = iclsDevuelveDts.DevuelveValor("ident", "Planea_Produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc) ='" & item(0) & "' AND Idprodu01=" & item(2) & " AND Serie=" & item(8), "S")
-                pro = item(4) & "-" & pro.Trim
+                pro = iclsDevuelveDts.DevuelveValor("ident", "Planea_Produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc) ='" & item(6) & "' AND Idprodu01=" & item(8) & " AND Serie=" & item(9), "S")
+                pro = "1-" & pro.Trim
 
             ElseIf OdbConnection.tipoMovimiento = "EntradaMP" Or OdbConnection.tipoMovimiento = "salidaMP" Then
                 pro = item(1).ToString.Substring(item(6).ToString.LastIndexOf("-") + 1)
                 pro = item(8) & "-" & pro.Trim
             End If
-            DgvMovAlmacen(5, ri).Value = pro
-            DgvMovAlmacen(6, ri).Value = Trim(item(0))
-            DgvMovAlmacen("idMov", ri).Value = Trim(item(7))
+            DgvMovAlmacen("idplanea", ri).Value = pro
+            DgvMovAlmacen("Cvalant", ri).Value = Trim(item(5))
+            DgvMovAlmacen("lote2", ri).Value = Trim(item(10))
+            DgvMovAlmacen("idmov", ri).Value = Trim(item(7))
             DgvMovAlmacen("idAlm1", ri).Value = Trim(item(2))
             DgvMovAlmacen("idProd1", ri).Value = Trim(item(8))
             ri = ri + 1
@@ -333,7 +334,7 @@ Public Class FrmAlm03
             existenciasAutorizadas = iclsFuncionesTk.ExistenciasAdmin(DgvMovAlmacen("idProd1", iPos).Value, "cidalmacen=" & DgvMovAlmacen("idAlm1", iPos).Value)
             existenciaLote = 0
             existenciasProd = 0
-            Dim sSerie As String = Trim(DgvMovAlmacen(4, iPos).Value)
+            Dim sSerie As String = Trim(DgvMovAlmacen("idplanea", iPos).Value)
 
             sSerie = Mid(sSerie, sSerie.IndexOf("-") + 2)
             If tipo = "E" Then
@@ -364,8 +365,7 @@ Public Class FrmAlm03
             'Obtiene las existencias del acumulado
             existenciasAutorizadas = 0
 
-            Dim sSerie As String = DgvMovAlmacen(5, iPos).Value
-            sSerie = Mid(sSerie, 1, sSerie.IndexOf("--"))
+            Dim sSerie As String = DgvMovAlmacen("lote2", iPos).Value
             existenciasAutorizadas = CDbl(iclsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & DgvMovAlmacen("idProd1", iPos).Value & " AND Lote='" & sSerie & "' AND CidAlmacen=" & DgvMovAlmacen("idAlm1", iPos).Value, "S"))
             existenciaLote = iclsFuncionesTk.ExistenciasAdmin(DgvMovAlmacen("idProd1", iPos).Value, "cidalmacen=" & DgvMovAlmacen("idAlm1", iPos).Value)
             cantidad = ValNue - ValAnt
@@ -410,7 +410,7 @@ Public Class FrmAlm03
                     iclsManttoTablas.operacion("UPDATE admDocumentos SET Cimpreso=0 WHERE CIDDOCUMENTO=" & idDocto)
                 End If
                 resp = SDK_ADMW.fEditarMovimiento()
-                If resp = 1 Then
+                If resp = 0 Then
                     cadena = "Cunidades"
                     resp = SDK_ADMW.fSetDatoMovimiento(cadena, CStr(valor))
 
@@ -425,18 +425,18 @@ Public Class FrmAlm03
             End If
             iclsFuncionesSDK.terminaSDK()
         Else
-            resp = 1
+            resp = 0
         End If
-        If resp = 1 Then
+        If resp = 0 Then
             Dim seguimiento() As String
 
             If existenciaLote >= 0 = False Then
-                iclsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciaLote & " WHERE Cidprodu01=" & DgvMovAlmacen("idProd1", posAct).Value & " AND Lote='" & TextoLiteral(DgvMovAlmacen(3, posAct).Value) & "' AND CidAlmacen=" & DgvMovAlmacen("idAlm1", posAct).Value)
+                iclsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciaLote & " WHERE Cidprodu01=" & DgvMovAlmacen("idProd1", posAct).Value & " AND Lote='" & TextoLiteral(DgvMovAlmacen("lote2", posAct).Value) & "' AND CidAlmacen=" & DgvMovAlmacen("idAlm1", posAct).Value)
 
             End If
 
             ReDim seguimiento(2)
-            seguimiento = Split(DgvMovAlmacen(5, posAct).Value, "-")
+            seguimiento = Split(DgvMovAlmacen("idplanea", posAct).Value, "-")
 
             If tipo = 4 Then
                 iclsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & existenciasProd & " WHERE Ident =" & seguimiento(0))
@@ -497,9 +497,9 @@ Public Class FrmAlm03
                 Me.Refresh()
                 Dim nR As Integer = Me.DgvMovAlmacen.RowCount - 1
                 For i As Integer = 0 To nR Step 1
-                    ValNue = CDbl(Me.DgvMovAlmacen(6, i).Value)
-                    ValAnt = CDbl(Me.DgvMovAlmacen(0, i).Value)
-                    If Me.DgvMovAlmacen(3, i).Value <> Me.DgvMovAlmacen(0, i).Value Then
+                    ValNue = CDbl(Me.DgvMovAlmacen(3, i).Value)
+                    ValAnt = CDbl(Me.DgvMovAlmacen("Cvalant", i).Value)
+                    If Me.DgvMovAlmacen(3, i).Value <> Me.DgvMovAlmacen("Cvalant", i).Value Then
                         If OdbConnection.tipoMovimiento = "EntradaPT" Then
                             ValorPT = movimientoPT("E", i)
                             ValorMP = movimientoMP("E", i)
@@ -554,7 +554,7 @@ Public Class FrmAlm03
             Dim seguimiento As String
             Dim estado As String
 
-            strSerie = DgvMovAlmacen(5, DgvMovAlmacen.CurrentRow().Index).Value
+            strSerie = DgvMovAlmacen("idplanea", DgvMovAlmacen.CurrentRow().Index).Value
             tipo1 = Mid(strSerie, 1, strSerie.IndexOf("-"))
 
             seguimiento = Mid(strSerie, strSerie.LastIndexOf("-") + 2)
@@ -569,9 +569,9 @@ Public Class FrmAlm03
                 'Actualizamos la cantidad en acumuladolotes,planea_produccion y planeaseries
                 ajustePrinovio(DgvMovAlmacen.CurrentRow().Index, 2)
                 If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
-                    iclsManttoTablas.operacion("DELETE FROM MGW10010 WHERE Cidmovim01=" & DgvMovAlmacen("idMov", DgvMovAlmacen.CurrentRow().Index).Value)
+                    iclsManttoTablas.operacion("DELETE FROM MGW10010 WHERE Cidmovim01=" & DgvMovAlmacen("idmov", DgvMovAlmacen.CurrentRow().Index).Value)
                 Else
-                    iclsManttoTablas.operacion("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=" & DgvMovAlmacen("idMov", DgvMovAlmacen.CurrentRow().Index).Value)
+                    iclsManttoTablas.operacion("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=" & DgvMovAlmacen("idmov", DgvMovAlmacen.CurrentRow().Index).Value)
                 End If
                 DgvMovAlmacen.Rows.RemoveAt(DgvMovAlmacen.CurrentRow().Index)
             End If
@@ -594,18 +594,18 @@ Public Class FrmAlm03
             cantidadLote = CDbl(sEdoCuenta)
         End If
         Dim lote2 As String = DgvMovAlmacen("lote2", posRen).Value
-        controles = DgvMovAlmacen(5, posRen).Value.ToString.Split(CChar(" "))
+        controles = DgvMovAlmacen("idplanea", posRen).Value.ToString.Split(CChar("-"))
         If OdbConnection.tipoMovimiento = "EntradaPT" Then
             cantidadLote = cantidadLote - DgvMovAlmacen(3, posRen).Value
-            existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Ent_prod", "planea_produccion", "WHERE Ident=" & controles(0), "S"))
-            existenciasProd = existenciasProd - DgvMovAlmacen(6, posRen).Value
+            existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Ent_prod", "planea_produccion", "WHERE Ident=" & controles(1), "S"))
+            existenciasProd = existenciasProd - DgvMovAlmacen(3, posRen).Value
 
             Call modificacion(0, cantidadLote, existenciasProd, 20, posRen, bOperacion)
 
         ElseIf OdbConnection.tipoMovimiento = "salidaPT" Then
-            cantidadLote = cantidadLote + DgvMovAlmacen(8, posRen).Value
+            cantidadLote = cantidadLote + DgvMovAlmacen(3, posRen).Value
             existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Ent_prod", "planea_produccion", "WHERE Ident=" & controles(1), "S"))
-            existenciasProd = existenciasProd + DgvMovAlmacen(7, posRen).Value
+            existenciasProd = existenciasProd + DgvMovAlmacen(3, posRen).Value
 
             Call modificacion(0, cantidadLote, existenciasProd, 21, posRen, bOperacion)
 
@@ -616,7 +616,7 @@ Public Class FrmAlm03
             Else
                 existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Salida_act", "planeaseries", "WHERE Ident=" & controles(2), "S"))
             End If
-            existenciasProd = existenciasProd + Me.DgvMovAlmacen(4, posRen).Value
+            existenciasProd = existenciasProd + Me.DgvMovAlmacen(3, posRen).Value
             If existenciasProd > 0 Then
                 modificacion(0, 0, existenciasProd, 6, posRen, bOperacion)
 
@@ -628,7 +628,7 @@ Public Class FrmAlm03
             Else
                 existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Salida_act", "planeaseries", "WHERE Ident=" & controles(2), "S"))
             End If
-            existenciasProd = existenciasProd - Me.DgvMovAlmacen(7, posRen).Value
+            existenciasProd = existenciasProd - Me.DgvMovAlmacen(3, posRen).Value
             Call modificacion(0, 0, existenciasProd, 7, posRen, bOperacion)
         End If
     End Sub
@@ -656,9 +656,9 @@ Public Class FrmAlm03
                 Me.picMsg.Focus()
             Else
                 If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
-                    registros = iclsDevuelveDts.DevuelveDTS("Ciddocum01,Cfecha", "Mgw10008", "WHERE Cfolio=" & Val(txtOrdP.Text) & " AND Cidconce01=" & idMov1, 2).Tables(1)
+                    registros = iclsDevuelveDts.DevuelveDTS("Ciddocum01,Cfecha", "Mgw10008", "WHERE Cfolio=" & Val(txtOrdP.Text) & " AND Cidconce01=" & idMov1, 2).Tables(0)
                 Else
-                    registros = iclsDevuelveDts.DevuelveDTS("CIDDOCUMENTO,CFECHA", "admDocumentos", "WHERE Cfolio=" & Val(txtOrdP.Text) & " AND CIDCONCEPTODOCUMENTO=" & idMov1, 1).Tables(1)
+                    registros = iclsDevuelveDts.DevuelveDTS("CIDDOCUMENTO,CFECHA", "admDocumentos", "WHERE Cfolio=" & Val(txtOrdP.Text) & " AND CIDCONCEPTODOCUMENTO=" & idMov1, 1).Tables(0)
                 End If
                 If registros.Rows.Count = False Then
                     iclsLlenaControl.Mensaje(Me.LblInfo, Me.picMsg, "El número de folio no existe", 4)
@@ -749,7 +749,7 @@ Public Class FrmAlm03
         Dim pr As Integer
         Dim sClave As String
         For i As Integer = 0 To DgvMovAlmacen.RowCount - 1 Step 1
-            sClave = Me.DgvMovAlmacen(6, i).Value
+            sClave = Me.DgvMovAlmacen("idplanea", i).Value
             pr = sClave.IndexOf("-")
             sClave = Mid(sClave, sClave.IndexOf("-") + 2)
             If iclsDevuelveDts.DevuelveValor("Estado", "planea_produccion", "WHERE Ident = " & sClave, "S").Trim() = "1" Then

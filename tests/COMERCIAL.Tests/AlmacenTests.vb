@@ -514,4 +514,56 @@ Public Class AlmacenTests
             borra()
         End Try
     End Sub
+
+    ' Trabajo: FrmAlm03 Modificación seguimiento Producción. Entrada 9480 (concepto 1) de la orden 9480
+    ' con dos partidas de PT001 (lotes LT-9480 y LT-9481, ya acumulados): se elige el tipo y el folio
+    ' con F3, Aceptar lleva la cantidad cambiada al movimiento y Eliminar quita la otra partida.
+    <Fact>
+    Public Sub ModificacionDeSeguimientoCambiaYEliminaPartidas()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=9480")
+                        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9480")
+                        Sql("DELETE FROM planea_produccion WHERE orden=9480")
+                        Sql("DELETE FROM acumuladolotestk WHERE lote IN ('LT-9480', 'LT-9481')")
+                    End Sub
+        borra()
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDCONCEPTODOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CTEXTOEXTRA1) VALUES (9480, 1, 32, 9480, @p0, '9480->OP')", Date.Today)
+        For Each m In {New Object() {9480, 5, "LT-9480"}, New Object() {9481, 3, "LT-9481"}}
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1, CTEXTOEXTRA2, CIMPORTEEXTRA3, CAFECTAEXISTENCIA) VALUES (@p0, 9480, 32, 1, 1, @p1, '9480->OP', @p2, 1, 1)", m)
+            Sql("INSERT INTO acumuladolotestk (Cidprodu01, Lote, Cunidades, Cidalmacen) VALUES (1, @p1, @p0, 1)", m(1), m(2))
+        Next
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+            "VALUES (9480, '', 'OP', '', '1', '0', 'PT001', 1, 1, '1', 10, 10, 'PT001', 0, 8, 0, 0, 0, 0, 1)")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm03
+                    frm.Show()
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+                    Application.DoEvents()
+                    Using EligeEnBusqueda("1", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Using EligeEnBusqueda("9480", avisos)
+                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
+                    Dim fila = Function(lote As String) frm.DgvMovAlmacen.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("lote2").Value) = lote)
+                    fila("LT-9480").Cells("cant").Value = "7"
+                    Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    frm.DgvMovAlmacen.CurrentCell = fila("LT-9481").Cells(0)
+                    Using ContestaSi(avisos)
+                        Llama(frm, "tsbEliminar_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.DgvMovAlmacen.RowCount = 1, String.Join(" | ", avisos))
+                End Using
+                Assert.Equal({"Deseas eliminar la partida seleccionada"}, avisos.ToArray)
+                Assert.Equal({"9480|7"}, Sql("SELECT CIDMOVIMIENTO, CUNIDADES FROM admMovimientos WHERE CIDDOCUMENTO=9480").Rows.Cast(Of DataRow).Select(Function(f) f(0) & "|" & CDbl(f(1))).ToArray)
+            End Sub)
+        Finally
+            borra()
+        End Try
+    End Sub
 End Class

@@ -258,7 +258,7 @@ Partial Public Class FrmRptDsj03
                     dtg.Rows.Add("", "", "", "", "", "% EFIC")
                     limpiaArreglo()
                     sCol(5) = "% EFIC"
-                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(Fila - 1)(9).ToString.Trim), xlsHoja)
+                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(Fila - 1)(11).ToString.Trim), xlsHoja)
                     dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                     Me.enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, sDecUni)
                     iAuxRen += 1
@@ -299,38 +299,38 @@ Partial Public Class FrmRptDsj03
                     sCol(4) = ""
                     sCol(5) = FormatNumber(sExist, OdbConnection.iDecimalesUnidades)
 
-                    sCol(6) = FormatNumber(0, OdbConnection.iDecimalesUnidades)
-                    ' Cost per minute is cost_act / minutes, for example 120 / 60 = 2. The string
+                    sCol(13) = FormatNumber(0, OdbConnection.iDecimalesUnidades)
+                    ' TOTAL (13) starts at 0 for ponerCantidad to add the days to. VPM (16), the
+                    ' cost per minute, is cost_act / minutes, for example 120 / 60 = 2. The string
                     ' operands are converted to Double, so zero minutes (always the case for
                     ' coupon type 2 rows in AdminPAQ) gives infinity rather than an exception.
-                    sCol(7) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim, OdbConnection.iDecimalesUnidades)
-                    dtg(6, iRenctd).Value = FormatNumber(0, OdbConnection.iDecimalesUnidades)
-                    dtg(7, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim, OdbConnection.iDecimalesUnidades)
-                    ' Column 8 cost: a sample row that is not coupon type 2 is divided by
+                    sCol(16) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                    dtg(13, iRenctd).Value = FormatNumber(0, OdbConnection.iDecimalesUnidades)
+                    dtg(16, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                    ' Column 15 (VPP) cost: a sample row that is not coupon type 2 is divided by
                     ' iDiasAux, for example 120 / 1.2 = 100. All other rows keep cost_act as is.
                     If dt.AsEnumerable()(Fila)(9).ToString.Trim = 1 Then
                         If (CInt(dt.AsEnumerable()(Fila)(12)) = 2) = False Then
-                            dtg(8, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / iDiasAux, OdbConnection.iDecimalesUnidades)
-                            sCol(8) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / iDiasAux, OdbConnection.iDecimalesUnidades)
+                            dtg(15, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / iDiasAux, OdbConnection.iDecimalesUnidades)
+                            sCol(15) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / iDiasAux, OdbConnection.iDecimalesUnidades)
                         Else
-                            dtg(8, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
-                            sCol(8) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                            dtg(15, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                            sCol(15) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
                         End If
                     Else
-                        dtg(8, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
-                        sCol(8) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                        dtg(15, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                        sCol(15) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim, OdbConnection.iDecimalesUnidades)
 
                     End If
 
-                    ' Must run before the column 19 and 20 updates below, which read this row's
-                    ' columns 17 and 19.
+                    ' Fills the day columns 6 to 12 and the TOTAL column 13.
                     Me.ponerCantidad(iRenctd, dt.AsEnumerable()(Fila)(10).ToString.Trim, Q1, dt.AsEnumerable()(Fila)(11).ToString.Trim, dt.AsEnumerable()(Fila)(9).ToString.Trim, dtg)
-                    dtg(19, iRenctd).Value = FormatNumber(CDbl(dtg(19, iRenctd).Value + iImporte), OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
-                    sCol(19) = FormatNumber(iImporte, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
-                    ' Column 20 = column 17 × column 19, for example 2.5 × 40 = 100. The grid uses
-                    ' the accumulated column 19, while sCol(19) holds only this row's iImporte.
-                    dtg(20, iRenctd).Value = FormatNumber(CDbl(dtg(17, iRenctd).Value) * CDbl(dtg(19, iRenctd).Value), OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
-                    sCol(20) = FormatNumber(CDbl(sCol(19)) * CDbl(sCol(17)), OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
+                    dtg(14, iRenctd).Value = FormatNumber(CDbl(dtg(14, iRenctd).Value + iImporte), OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
+                    sCol(14) = FormatNumber(iImporte, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
+                    ' TOTAL IMP (17) = VPP (15) × PIEZAS (14), for example 2.5 × 40 = 100. The grid
+                    ' uses the accumulated column 14, while sCol(14) holds only this row's iImporte.
+                    dtg(17, iRenctd).Value = FormatNumber(CDbl(dtg(15, iRenctd).Value) * CDbl(dtg(14, iRenctd).Value), OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
+                    sCol(17) = FormatNumber(CDbl(sCol(14)) * CDbl(sCol(15)), OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
                     dgvRenxlsOrig = dtg.Rows(iRenctd)
                     Me.enviaExcel(xlsHoja, 2, iAuxRen, dgvRenxlsOrig, sDecUni)
                     iAuxRen = iAuxRen + 1
@@ -385,8 +385,8 @@ Partial Public Class FrmRptDsj03
                 dtg.Rows.Add("", "", "", "", "", "% EFIC")
                 limpiaArreglo()
                 sCol(5) = "% EFIC"
-                ' % EFIC for the last operator uses the sample flag of the final data row.
-                Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(dt.Rows.Count - 1)(9).ToString.Trim), xlsHoja)
+                ' % EFIC for the last operator uses the operator of the final data row.
+                Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(dt.Rows.Count - 1)(11).ToString.Trim), xlsHoja)
                 dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                 enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, sDecUni)
                 iAuxRen += 1

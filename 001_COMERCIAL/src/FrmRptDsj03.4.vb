@@ -75,7 +75,7 @@ Partial Public Class FrmRptDsj03
                     hojaEx.Cells.Item(iRen, iCol) = sCampo
                     If IsNumeric(sCampo) Then
                         If sCampo.Contains(".") Then
-                            If sCampo.Contains("%") = 1 Then
+                            If sCampo.Contains("%") = False Then
                                 If iCol < 55 Then 'Celda Cantidades
                                     hojaEx.Range(hojaEx.Cells(iRen, iCol), hojaEx.Cells(iRen, iCol)).NumberFormat = sFormato
                                 Else
@@ -94,9 +94,10 @@ Partial Public Class FrmRptDsj03
         Next
     End Sub
     Private Sub sumaFac_x_Dia(ByVal iPosIni As Integer, ByVal iRenAct1 As Integer, ByVal iTipo As Integer, ByVal iIdOperario As Integer, ByVal hojaEx As Excel.Worksheet)
-        ' There are seven day slots starting at index 8, which matches the dia+8 placement in
-        ' cupImp.
-        Dim iPosIniFact As Integer = 8
+        ' There are seven day slots starting at index 7: the subtotal rows are written from sheet
+        ' column 1, so slot 7 lands in sheet column 8, the first day column of the detail rows
+        ' (written from sheet column 2).
+        Dim iPosIniFact As Integer = 7
         Dim dFecha As Date = dtpFechaI.Value
         Dim nJornada As Double = 0
         For i As Integer = 0 To 6
@@ -106,12 +107,12 @@ Partial Public Class FrmRptDsj03
 #Disable Warning BC42016 ' La conversión de "Object" a "Double" podría generar un error en tiempo de ejecución.
                     ' An empty cell reads as Nothing and adds 0. Text in the cell throws at
                     ' run time.
-                    j += hojaEx.Cells.Item(k, iPosIniFact + 28).Value
+                    j += hojaEx.Cells.Item(k, iPosIniFact + 1).Value
 #Enable Warning BC42016 ' La conversión de "Object" a "Double" podría generar un error en tiempo de ejecución.
                 ElseIf iTipo = 2 Then
 #Disable Warning BC42016 ' La conversión de "Object" a "Double" podría generar un error en tiempo de ejecución.
-                    ' Adds up the column at +30 weighted by column 27 over the same rows.
-                    j += hojaEx.Cells.Item(k, iPosIniFact + 30).Value * hojaEx.Cells.Item(k, 27).Value
+                    ' Adds up the day column weighted by the VPM column (sheet column 17) over the same rows.
+                    j += hojaEx.Cells.Item(k, iPosIniFact + 1).Value * hojaEx.Cells.Item(k, 17).Value
 #Enable Warning BC42016 ' La conversión de "Object" a "Double" podría generar un error en tiempo de ejecución.
                 ElseIf iTipo = 3 Then
                 End If
@@ -138,10 +139,10 @@ Partial Public Class FrmRptDsj03
                         ' Days with no shift minutes leave the percentage unset, which avoids
                         ' dividing by zero.
                         If nJ > 0 Then
-                            ' Efficiency is the minutes from the row two above the last
-                            ' divided by the shift minus the meal break. For example, 450 over
-                            ' (510-30) gives 93.75%.
-                            sCol(iPosIniFact) = FormatNumber(CDbl(hojaEx.Cells.Item(iRenAct1 - 2, iPosIniFact + 12).Value) / nJ * 100, iDecimalesUnidades, vbUseDefault, vbUseDefault, vbUseDefault) & "%"
+                            ' Efficiency is the day's minutes from the MINUTOS row (one above
+                            ' the last) divided by the shift minus the meal break. For example,
+                            ' 450 over (510-30) gives 93.75%.
+                            sCol(iPosIniFact) = FormatNumber(CDbl(hojaEx.Cells.Item(iRenAct1 - 1, iPosIniFact + 1).Value) / nJ * 100, iDecimalesUnidades, vbUseDefault, vbUseDefault, vbUseDefault) & "%"
                         End If
                         nJornada += nJ
                         ' Each day slot takes the next calendar day from the picker's start

@@ -41,9 +41,9 @@ Partial Public Class FrmRptDsj03
                     sCol(i) = FormatNumber(Cant * 1, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
                 End If
 
-                ' Column 1 is set to column 3 plus this day's value, so sCol(3) must already hold
+                ' The TOTAL column 13 adds up the day values, so sCol(13) must already hold
                 ' numeric text or CDbl throws.
-                sCol(1) = FormatNumber(CDbl(sCol(3)) + CDbl(sCol(i)), OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
+                sCol(13) = FormatNumber(CDbl(sCol(13)) + CDbl(sCol(i)), OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
             Else
                 If sCol(i) = "" Then
                     sCol(i) = FormatNumber(0, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)

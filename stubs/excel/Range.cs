@@ -108,6 +108,10 @@ namespace Microsoft.Office.Interop.Excel
                 object v = otro != null ? otro.Value : value;
                 for (int f = F1; f <= F2; f++)
                     for (int c = C1; c <= C2; c++) Asignar(Ws.Cell(f, c), v);
+                // A workbook already shown (Visible = True before it is filled) is saved again, as
+                // Excel would show the new values in its window.
+                Workbook libro = Hoja.Libro;
+                if (libro != null && libro.App != null && libro.App.Visible && libro.FullName != null && !libro.DeArchivo) libro.Xl.Save();
             }
         }
 

@@ -229,8 +229,7 @@ Public Class DestajoTests
     End Sub
 
     ' Nómina diaria (FrmRptDsj03): sin filtro de operario ni de proceso Aceptar (thrReporte, lo que
-    ' corre su hilo) avisa y no toca las rejillas. Con filtro el reporte no llega al final: la
-    ' rejilla tiene 21 columnas y ponerEncabezado/ponerCantidad recorren 31 días.
+    ' corre su hilo) avisa y no toca las rejillas.
     <Fact>
     Public Sub NominaDiariaSinFiltroAvisa()
         AbreEmpresaDemo()

@@ -34,16 +34,17 @@ Partial Public Class FrmRptDsj03
                 ' sCol(5) acts as a multiplier when positive. For example, a count of 12 with
                 ' sCol(5) = 2.5 gives 30. Otherwise the raw count is kept.
                 If sCol(5) > 0 Then
-                    ' Digit grouping is off so the text can be read back by CDbl. For example,
-                    ' 1234.5 with 2 decimals gives "1234.50" rather than "1,234.50".
-                    sCol(i) = FormatNumber(Cant * sCol(5), OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
+                    ' Digit grouping is off and the leading zero kept so the text can be read
+                    ' back by CDbl. For example, 1234.5 with 2 decimals gives "1234.50" rather
+                    ' than "1,234.50", and 0 with no decimals gives "0" rather than "".
+                    sCol(i) = FormatNumber(Cant * sCol(5), OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
                 Else
-                    sCol(i) = FormatNumber(Cant * 1, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
+                    sCol(i) = FormatNumber(Cant * 1, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
                 End If
 
                 ' The TOTAL column 13 adds up the day values, so sCol(13) must already hold
                 ' numeric text or CDbl throws.
-                sCol(13) = FormatNumber(CDbl(sCol(13)) + CDbl(sCol(i)), OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
+                sCol(13) = FormatNumber(CDbl(sCol(13)) + CDbl(sCol(i)), OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
             Else
                 If sCol(i) = "" Then
                     sCol(i) = FormatNumber(0, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)

@@ -122,14 +122,14 @@ Partial Class FrmVts01
         Me.GroupBox1.Controls.Add(Me.TxtDirEnv)
         Me.GroupBox1.Controls.Add(Me.TxtDirCli)
         Me.GroupBox1.Controls.Add(Me.Label6)
-        Me.GroupBox1.Controls.Add(Me.Panel12)
         Me.GroupBox1.Controls.Add(Me.TxtRfc)
-        Me.GroupBox1.Controls.Add(Me.Panel11)
+        Me.GroupBox1.Controls.Add(Me.Panel12)
         Me.GroupBox1.Controls.Add(Me.TxtNombre)
-        Me.GroupBox1.Controls.Add(Me.Panel10)
+        Me.GroupBox1.Controls.Add(Me.Panel11)
         Me.GroupBox1.Controls.Add(Me.TxtCodigo)
-        Me.GroupBox1.Controls.Add(Me.Panel9)
+        Me.GroupBox1.Controls.Add(Me.Panel10)
         Me.GroupBox1.Controls.Add(Me.TxtFecha)
+        Me.GroupBox1.Controls.Add(Me.Panel9)
         Me.GroupBox1.Controls.Add(Me.Label5)
         Me.GroupBox1.Controls.Add(Me.Label4)
         Me.GroupBox1.Controls.Add(Me.Label3)
@@ -302,9 +302,9 @@ Partial Class FrmVts01
         Me.GroupBox3.Controls.Add(Me.GrpMotivo)
         Me.GroupBox3.Controls.Add(Me.GroupBox7)
         Me.GroupBox3.Controls.Add(Me.Grpetiqueta)
-        Me.GroupBox3.Location = New System.Drawing.Point(1054, 126)
+        Me.GroupBox3.Location = New System.Drawing.Point(0, 126)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(218, 593)
+        Me.GroupBox3.Size = New System.Drawing.Size(1272, 593)
         Me.GroupBox3.TabIndex = 4
         Me.GroupBox3.TabStop = False
         '
@@ -314,7 +314,7 @@ Partial Class FrmVts01
         Me.Panel8.BackgroundImage = CType(resources.GetObject("Panel8.BackgroundImage"), System.Drawing.Image)
         Me.Panel8.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel8.Controls.Add(Me.Label9)
-        Me.Panel8.Location = New System.Drawing.Point(0, 8)
+        Me.Panel8.Location = New System.Drawing.Point(1054, 8)
         Me.Panel8.Name = "Panel8"
         Me.Panel8.Size = New System.Drawing.Size(217, 24)
         Me.Panel8.TabIndex = 1
@@ -334,9 +334,9 @@ Partial Class FrmVts01
         'GroupBox6
         '
         Me.GroupBox6.Controls.Add(Me.DgvPedidos)
-        Me.GroupBox6.Location = New System.Drawing.Point(0, 30)
+        Me.GroupBox6.Location = New System.Drawing.Point(0, 141)
         Me.GroupBox6.Name = "GroupBox6"
-        Me.GroupBox6.Size = New System.Drawing.Size(217, 36)
+        Me.GroupBox6.Size = New System.Drawing.Size(1053, 452)
         Me.GroupBox6.TabIndex = 3
         Me.GroupBox6.TabStop = False
         '
@@ -349,7 +349,7 @@ Partial Class FrmVts01
         Me.DgvPedidos.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.DgvPedidos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvPedidos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column9, Me.Column10, Me.Column11, Me.Idprod, Me.OrdCli, Me.idAlmacen})
-        Me.DgvPedidos.Location = New System.Drawing.Point(-5433, -4189)
+        Me.DgvPedidos.Location = New System.Drawing.Point(3, 16)
         Me.DgvPedidos.Name = "DgvPedidos"
         Me.DgvPedidos.ReadOnly = True
         DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
@@ -362,7 +362,7 @@ Partial Class FrmVts01
         Me.DgvPedidos.RowHeadersDefaultCellStyle = DataGridViewCellStyle8
         Me.DgvPedidos.RowHeadersVisible = False
         Me.DgvPedidos.RowHeadersWidth = 4
-        Me.DgvPedidos.Size = New System.Drawing.Size(22076, 542)
+        Me.DgvPedidos.Size = New System.Drawing.Size(1047, 433)
         Me.DgvPedidos.TabIndex = 9
         '
         'Column1
@@ -481,7 +481,7 @@ Partial Class FrmVts01
         Me.GrpMotivo.Controls.Add(Me.CmbMotivo)
         Me.GrpMotivo.Controls.Add(Me.BtnCanPedido)
         Me.GrpMotivo.Controls.Add(Me.BtnSolicitud)
-        Me.GrpMotivo.Location = New System.Drawing.Point(2, 516)
+        Me.GrpMotivo.Location = New System.Drawing.Point(1056, 516)
         Me.GrpMotivo.Name = "GrpMotivo"
         Me.GrpMotivo.Size = New System.Drawing.Size(214, 77)
         Me.GrpMotivo.TabIndex = 2
@@ -531,7 +531,7 @@ Partial Class FrmVts01
         Me.GroupBox7.Controls.Add(Me.TextBox5)
         Me.GroupBox7.Controls.Add(Me.TextBox2)
         Me.GroupBox7.Enabled = False
-        Me.GroupBox7.Location = New System.Drawing.Point(4, 85)
+        Me.GroupBox7.Location = New System.Drawing.Point(1058, 85)
         Me.GroupBox7.Name = "GroupBox7"
         Me.GroupBox7.Size = New System.Drawing.Size(209, 107)
         Me.GroupBox7.TabIndex = 1
@@ -607,7 +607,7 @@ Partial Class FrmVts01
         '
         Me.Grpetiqueta.Controls.Add(Me.ChkReetiqueta)
         Me.Grpetiqueta.Controls.Add(Me.ChkEtiqueta)
-        Me.Grpetiqueta.Location = New System.Drawing.Point(37, 502)
+        Me.Grpetiqueta.Location = New System.Drawing.Point(1091, 502)
         Me.Grpetiqueta.Name = "Grpetiqueta"
         Me.Grpetiqueta.Size = New System.Drawing.Size(142, 41)
         Me.Grpetiqueta.TabIndex = 0

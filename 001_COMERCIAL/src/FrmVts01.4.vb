@@ -77,7 +77,7 @@ Partial Public Class FrmVts01
             End If
 
 
-            If listaPrecio() = 0 Then
+            If listaPrecio() <> 0 Then
                 Exit Sub
             End If
 
@@ -98,15 +98,23 @@ Partial Public Class FrmVts01
                 Exit Sub
             End If
             For i = 0 To Me.DgvPedidos.RowCount - 3
-                Dim mensaje As String = Me.IClsDevuelveDts.DevuelveValor("Cidmovim01", "fecha_cliente", "WHERE Cidmovim01=" & Me.DgvPedidos.Item(0, i).Value, "S")
+                Dim mensaje As String = Me.IClsDevuelveDts.DevuelveValor("Cidmovim01", "fecha_cliente", "WHERE Cidmovim01=" & Me.DgvPedidos.Item("OrdCli", i).Value, "S")
                 If (mensaje) = "NULL" Then
                     Dim fechacalc As Date
-                    fechacalc = Me.DgvPedidos.Item(1, i).Value
-                    Me.IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Me.DgvPedidos.Item(4, i).Value & "," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0,.T.)")
+                    fechacalc = Me.DgvPedidos.Item("Column10", i).Value
+                    If sTipoSistema = "AdminPAQ" Then
+                        Me.IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Me.DgvPedidos.Item("OrdCli", i).Value & "," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0," & fechacalc.ToString("{^yyyy/MM/dd}") & ",0,.T.)")
+                    Else
+                        ClsFuncionesTK.ConsultaParametros("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo) VALUES (@p0,@p1,@p2,0,@p2,0,1)", folio, CLng(Me.DgvPedidos.Item("OrdCli", i).Value), fechacalc.Date)
+                    End If
                 End If
             Next
 
-            Me.IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=1 WHERE Ciddocum01=" & Me.idDetalle)
+            If sTipoSistema = "AdminPAQ" Then
+                Me.IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=1 WHERE Ciddocum01=" & Me.idDetalle)
+            Else
+                ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CIMPORTEEXTRA1=1 WHERE CIDDOCUMENTO=@p0", Me.idDetalle)
+            End If
 
 
             If verificaCredito() = 1 Then
@@ -119,7 +127,11 @@ Partial Public Class FrmVts01
                 Select Case codigo
                     Case 0, 3
                         seguimientos(9, "0")
-                        Me.IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & Me.idDetalle)
+                        If sTipoSistema = "AdminPAQ" Then
+                            Me.IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & Me.idDetalle)
+                        Else
+                            ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=@p0", Me.idDetalle)
+                        End If
 
                     Case 1
                         Me.IClsLlenaControl.Mensaje(LblInfo, picMensajes, "Error durante el envío de mensajes, la operación solicitada no se realizará, favor de intentarlo nuevamente", 2)
@@ -135,7 +147,11 @@ Partial Public Class FrmVts01
                 Select Case codigo
                     Case 0, 3
                         seguimientos(14, "0")
-                        Me.IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & Me.idDetalle)
+                        If sTipoSistema = "AdminPAQ" Then
+                            Me.IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & Me.idDetalle)
+                        Else
+                            ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=@p0", Me.idDetalle)
+                        End If
 
                     Case 1
                         Me.IClsLlenaControl.Mensaje(LblInfo, picMensajes, "Error durante el envío de mensajes, la operación solicitada no se realizará, favor de intentarlo nuevamente", 4)
@@ -146,7 +162,7 @@ Partial Public Class FrmVts01
             Dim dtg As DataTable = Me.IClsDevuelveDts.DevuelveDTS("E.Clave,S.Estado,S.Etiquetas,S.Agrupa_lot,S.Observacio",
                                                                   "tblconceptostk as E " &
                                                                   "INNER JOIN seguimiento as S ON E.Ident=S.Estado ",
-                                                                  "WHERE Cfolio=" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "AND E.ctipodoc=10",
+                                                                  "WHERE Cfolio=" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND E.ctipodoc=10",
                                                                   2).Tables(0)
 
             Me.estatusPedido = dtg.Rows(0).Item(1)

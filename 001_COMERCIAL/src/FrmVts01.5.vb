@@ -21,7 +21,11 @@ Partial Public Class FrmVts01
 
                 ' Type "2" marks a package; its stock is checked per component, not for the
                 ' package itself.
-                resul = IClsDevuelveDts.DevuelveValor("Ctipopro01", "Mgw10005", "WHERE Cidprodu01=" & CLng(DgvPedidos.Item("Idprod", i).Value), "S") = "2"
+                If sTipoSistema = "AdminPAQ" Then
+                    resul = IClsDevuelveDts.DevuelveValor("Ctipopro01", "Mgw10005", "WHERE Cidprodu01=" & CLng(DgvPedidos.Item("Idprod", i).Value), "S") = "2"
+                Else
+                    resul = ClsFuncionesTK.ConsultaParametros("SELECT CTIPOPRODUCTO FROM admProductos WHERE CIDPRODUCTO=@p0", CLng(DgvPedidos.Item("Idprod", i).Value)).Rows(0)(0).ToString = "2"
+                End If
 
                 If resul = True Then
                     ' Lists the products linked to this package in Mgw10015 with their names.
@@ -30,33 +34,38 @@ Partial Public Class FrmVts01
                     For j = 0 To aux.Rows.Count - 1
 
                         With IClsFuncionesTk
-                            existencias = .ExistenciasAdmin(aux(j)(0), "cidalmacen=" & CLng(DgvPedidos.Item("Idalm", i).Value))
+                            existencias = .ExistenciasAdmin(aux(j)(0), "cidalmacen=" & CLng(DgvPedidos.Item("idAlmacen", i).Value))
                         End With
 
                         ' Components are reported only at zero stock in the line's warehouse;
                         ' quantity shortfall is not checked for them.
                         If existencias = 0 Then
-                            Dim alm = IClsDevuelveDts.DevuelveValor("Ccodigoa01", "Mgw10003", "WHERE Cidalmacen=" & CLng(DgvPedidos.Item("Idalm", i).Value), "S")
-                            qhubo += aux(j)(1) & " que pertenece al paquete " & DgvPedidos.Item("Prod", i).Value & " En el Almacén: " & alm & ControlChars.Cr
+                            Dim alm = IClsDevuelveDts.DevuelveValor("Ccodigoa01", "Mgw10003", "WHERE Cidalmacen=" & CLng(DgvPedidos.Item("idAlmacen", i).Value), "S")
+                            qhubo += aux(j)(1) & " que pertenece al paquete " & DgvPedidos.Item("Column2", i).Value & " En el Almacén: " & alm & ControlChars.Cr
                             band = 1
                         End If
                     Next
                 Else
 
                     With IClsFuncionesTk
-                        existencias = .ExistenciasAdmin(DgvPedidos.Item("Idprod", i).Value, "cidalmacen=" & CLng(DgvPedidos.Item("Idalm", i).Value))
+                        existencias = .ExistenciasAdmin(DgvPedidos.Item("Idprod", i).Value, "cidalmacen=" & CLng(DgvPedidos.Item("idAlmacen", i).Value))
                     End With
 
                     If existencias = 0 Then
-                        Dim alm = Trim(IClsDevuelveDts.DevuelveValor("Ccodigoa01", "Mgw10003", "WHERE Cidalmacen=" & CLng(DgvPedidos.Item("Idalm", i).Value), "S"))
+                        Dim alm As String
+                        If sTipoSistema = "AdminPAQ" Then
+                            alm = Trim(IClsDevuelveDts.DevuelveValor("Ccodigoa01", "Mgw10003", "WHERE Cidalmacen=" & CLng(DgvPedidos.Item("idAlmacen", i).Value), "S"))
+                        Else
+                            alm = Trim(ClsFuncionesTK.ConsultaParametros("SELECT CCODIGOALMACEN FROM admAlmacenes WHERE CIDALMACEN=@p0", CLng(DgvPedidos.Item("idAlmacen", i).Value)).Rows(0)(0).ToString)
+                        End If
                         qhubo += DgvPedidos.Item(1, i).Value & " En el Almacén: " & alm & ControlChars.Cr
                         band = 1
                     Else
                         ' A non-zero stock below the requested quantity is listed separately from
                         ' zero stock.
-                        entra = existencias < DgvPedidos.Item("Cantidad", i).Value
+                        entra = existencias < DgvPedidos.Item("Column3", i).Value
                         If entra Then
-                            qhay += DgvPedidos.Item("Prod", i).Value & ControlChars.Cr
+                            qhay += DgvPedidos.Item("Column2", i).Value & ControlChars.Cr
 
                             band2 = 1
                         End If
@@ -177,7 +186,11 @@ Partial Public Class FrmVts01
             idprodu = CStr(CLng(DgvPedidos.Item("Idprod", i).Value))
 
             ' Type "3" products skip the structure check.
-            res = IClsDevuelveDts.DevuelveValor("CTIPOPRO01", "Mgw10005", "WHERE Cidprodu01=" & idprodu, "S") <> "3"
+            If sTipoSistema = "AdminPAQ" Then
+                res = IClsDevuelveDts.DevuelveValor("CTIPOPRO01", "Mgw10005", "WHERE Cidprodu01=" & idprodu, "S") <> "3"
+            Else
+                res = ClsFuncionesTK.ConsultaParametros("SELECT CTIPOPRODUCTO FROM admProductos WHERE CIDPRODUCTO=@p0", CLng(idprodu)).Rows(0)(0).ToString <> "3"
+            End If
 
             If res Then
 
@@ -194,11 +207,11 @@ Partial Public Class FrmVts01
                     bus = buscaArreglo(DgvPedidos.Rows(i).Cells(0).Value, DgvPedidos.RowCount - 1) = 0
 
                     If bus Then
-                        qhubo = qhubo & DgvPedidos.Rows(i).Cells(0).Value & " " & DgvPedidos.Rows(i).Cells("DgvNomProd").Value & ControlChars.Cr
+                        qhubo = qhubo & DgvPedidos.Rows(i).Cells(0).Value & " " & DgvPedidos.Rows(i).Cells("Column2").Value & ControlChars.Cr
 
 
                         arregloEstruct(cont).codigo = DgvPedidos.Rows(i).Cells("Idprod").Value
-                        arregloEstruct(cont).descrip = DgvPedidos.Rows(i).Cells("DgvNomProd").Value
+                        arregloEstruct(cont).descrip = DgvPedidos.Rows(i).Cells("Column2").Value
 
                         cont = cont + 1
                     End If
@@ -267,7 +280,7 @@ Partial Public Class FrmVts01
                 ' flagged when setting 14 is 7.
                 dias = DateDiff(DateInterval.Day, CDate(TxtFecha.Text), CDate(ddd))
                 If dias < CDbl(tiempo) Then
-                    qhubo = qhubo & DgvPedidos.Rows(i).Cells("DgvCodigo").Value & " " & DgvPedidos.Rows(i).Cells("DgvNomProd").Value & ControlChars.Cr
+                    qhubo = qhubo & DgvPedidos.Rows(i).Cells("DgvCodigo").Value & " " & DgvPedidos.Rows(i).Cells("Column2").Value & ControlChars.Cr
                     tol(cont) = dias
 
                     cont = cont + 1
@@ -305,8 +318,8 @@ Partial Public Class FrmVts01
 
             ' A Nothing cell also equals "" in Visual Basic, so blank and unset customer dates are
             ' both reported.
-            If DgvPedidos.Item("DgvReqCli", i).Value = "" Then
-                qhubo += DgvPedidos.Rows(i).Cells(0).Value & " " & DgvPedidos.Rows(i).Cells("DgvNomProd").Value & ControlChars.Cr
+            If DgvPedidos.Item("Column10", i).Value = "" Then
+                qhubo += DgvPedidos.Rows(i).Cells(0).Value & " " & DgvPedidos.Rows(i).Cells("Column2").Value & ControlChars.Cr
                 band = 1
 
             End If

@@ -74,11 +74,11 @@ Partial Public Class FrmVts01
                 Dim precioLista As Double = CDbl(IClsDevuelveDts.DevuelveValor("cprecio1", "Mgw10005", "WHERE Cidprodu01=" & Me.DgvPedidos.Item("Idprod", n).Value, "S"))
 
                 If precioLista = Nothing Then
-                    cadena = cadena & Me.DgvPedidos.Item("Producto", n).Value & Chr(13)
+                    cadena = cadena & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
                 End If
 
-                If precioLista <> Me.DgvPedidos.Item("Enviada", n).Value Then
-                    cadena2 = cadena2 & Me.DgvPedidos.Item("Producto", n).Value & Chr(13)
+                If precioLista <> Me.DgvPedidos.Item("Column4", n).Value Then
+                    cadena2 = cadena2 & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
                 End If
 
             Next
@@ -107,7 +107,7 @@ Partial Public Class FrmVts01
 
                 idProd = CInt(Me.DgvPedidos.Item("Idprod", n).Value)
                 precioAdmin = IClsDevuelveDts.DevuelveValor("precio_m", "lista", "WHERE cidclien01 =" & idCli & " AND cidprodu01 =" & idProd, "S")
-                Dim importe As Double = CDbl(Me.DgvPedidos.Item("Enviada", n).Value)
+                Dim importe As Double = CDbl(Me.DgvPedidos.Item("Column4", n).Value)
 
                 If precioAdmin <> "NULL" Then
                     If CDbl(precioAdmin) > 0 Then
@@ -118,7 +118,7 @@ Partial Public Class FrmVts01
                                 carta = IClsDevuelveDts.DevuelveValor("carta_a", "lista", "WHERE cidclien01 =" & idCli & " AND cidprodu01 =" & idProd, "S")
 
                                 If carta = "NULL" Or carta = "False" Then
-                                    MsgBox("El producto :" & Me.DgvPedidos.Item("Producto", n).Value & " no cuenta con carta de aprobación", , "ERROR")
+                                    MsgBox("El producto :" & Me.DgvPedidos.Item("Column2", n).Value & " no cuenta con carta de aprobación", , "ERROR")
                                     bnd = 2
                                     Return bnd
                                 End If
@@ -133,12 +133,12 @@ Partial Public Class FrmVts01
                             End If
                             bnd = 0
                         Else
-                            MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Producto", n).Value & " del pedido es diferente a la lista de precio de RenvoRo")
+                            MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Column2", n).Value & " del pedido es diferente a la lista de precio de RenvoRo")
                             bnd = 3
                             Return bnd
                         End If
                     Else
-                        MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Producto", n).Value & " del pedido es 0 en la lista de precio de RenvoRo", , "ERROR")
+                        MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Column2", n).Value & " del pedido es 0 en la lista de precio de RenvoRo", , "ERROR")
                         bnd = 4
                         Return bnd
                     End If

@@ -392,4 +392,79 @@ Public Class VentasLiberacionTests
         frm.Close()
         BorraPedido(9380)
     End Sub
+    ' Un pedido de dos partidas de PT001 con estructura y existencias en el almacén 9389, sin seguimiento
+    ' (estado 0), con el buzón SMTP del usuario y la lista de la operación "op".
+    Private Shared Function SiembraPedidoDeDosPartidas(folio As Integer, op As Integer) As BuzonSmtp
+        SiembraPedido(folio, 0, 0)
+        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", folio)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA, COBSERVAMOV) " &
+            "VALUES (@p0, @p1, 2, 1, 1, 1, 100, 100, 16, 0, 116, @p2, '')", folio + 1, folio, Today)
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3, CIDALMACEN=9389 WHERE CIDDOCUMENTO=@p0", folio)
+        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=2 WHERE CIDDOCUMENTO=@p0", folio)
+        Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9389', 'Centro')")
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 1, 9389, 50)")
+        Sql("INSERT INTO Estruc_Producto (codigo, idprodu01, n_optimo) VALUES ('E-9389', 1, 1)")
+        Dim buzon As New BuzonSmtp()
+        Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+        Sql("INSERT INTO tbl00001tk (iduser, nombre, email, servsmtp, puerto, seguridad) VALUES (1, 'ADMINISTRADOR', 'ventas@demo.mx', '127.0.0.1', @p0, 0)", buzon.Puerto)
+        Sql("DELETE FROM tbl00002tk WHERE operacion=@p0", op)
+        Sql("INSERT INTO tbl00002tk (operacion, subopera, para_to) VALUES (@p0, 1, '1')", op)
+        Return buzon
+    End Function
+
+    Private Shared Sub BorraPedidoDeDosPartidas(folio As Integer, op As Integer)
+        Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+        Sql("DELETE FROM tbl00002tk WHERE operacion=@p0", op)
+        Sql("DELETE FROM fecha_cliente WHERE cfolio=@p0", folio)
+        Sql("DELETE FROM Tiempos_de_liberacion WHERE cfolio=@p0", folio)
+        Sql("DELETE FROM admExistenciaCosto WHERE CIDALMACEN=9389")
+        Sql("DELETE FROM Estruc_Producto WHERE codigo='E-9389'")
+        Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9389'")
+        BorraPedido(folio)
+    End Sub
+
+    ' Embarque: con la contraseña equivocada sólo avisa; con la buena (cliente con crédito) envía el aviso
+    ' de la operación 29 y deja el pedido en el estado 14, marcado en admDocumentos.
+    <Fact>
+    Public Sub LiberacionEnviaElPedidoAEmbarques()
+        AbreEmpresaDemo()
+        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9390, 29)
+        Dim concepto As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident=14 AND ctipodoc=10").Rows.Count = 0
+        If concepto Then SiembraEstado(14, "EN EMBARQUES", 10)
+        Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
+        Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=1000000 WHERE CIDCLIENTEPROVEEDOR=1")
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9390"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+            Dim info As Label = CType(Campo(frm, "LblInfo"), Label)
+            ' el usuario pasa a la contraseña (el LostFocus del folio vuelve a cargar el pedido)
+            CType(Campo(frm, "txtPwd"), TextBox).Focus()
+            Pausa(0.3)
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Assert.Equal("Proporcione la contraseña correcta", info.Text)
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Pausa(0.5)
+            Assert.Empty(avisos)
+            Assert.True(buzon.Recibido)
+            Assert.Equal(14, CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9390).Rows(0)(0)))
+            Dim doc As DataRow = Sql("SELECT CIMPORTEEXTRA1, CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9390).Rows(0)
+            Assert.Equal({1, 1}, {CInt(doc(0)), CInt(doc(1))})
+            Assert.Equal(Sql("SELECT clave FROM tblconceptostk WHERE ident=14 AND ctipodoc=10").Rows(0)(0).ToString.Trim, CType(Campo(frm, "LblEdo"), Label).Text)
+        Finally
+            t.Stop()
+            frm.Close()
+            Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
+            If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=14 AND ctipodoc=10")
+            BorraPedidoDeDosPartidas(9390, 29)
+        End Try
+    End Sub
 End Class

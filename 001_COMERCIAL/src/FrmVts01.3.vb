@@ -86,22 +86,26 @@ Partial Public Class FrmVts01
                     Exit Sub
                 End If
             End If
-            If fechacli() = 0 Then
+            If fechacli() = 1 Then
                 Exit Sub
             End If
             '''********************************************************************************************
             '''Aquí verificamos que hayan ingresado la fecha cliente de los productos
             ''''********************************************************************************************
             For x = 0 To DgvPedidos.RowCount - 2
-                If IClsDevuelveDts.DevuelveValor("Cidmovim01", "fecha_cliente", "WHERE Cidmovim01=" & DgvPedidos(14, x).Value, "S") = "NULL" Then
-                    Dim fechaCliente As Date = CDate(DgvPedidos(6, x).Value)
-                    Call IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)" & _
-                                                    "value(" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
-                                                            DgvPedidos(3, x).Value & "," & _
-                                                            "" & fechaCliente.ToString("{^yyyy/MM/dd}") & "," & _
-                                                            "0" & "," & _
-                                                            "" & fechaCliente.ToString("{^yyyy/MM/dd}") & "," & _
-                                                            "0" & ",.F.)")
+                If IClsDevuelveDts.DevuelveValor("Cidmovim01", "fecha_cliente", "WHERE Cidmovim01=" & DgvPedidos("OrdCli", x).Value, "S") = "NULL" Then
+                    Dim fechaCliente As Date = CDate(DgvPedidos("Column10", x).Value)
+                    If sTipoSistema = "AdminPAQ" Then
+                        Call IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)" & _
+                                                        "value(" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                                                                DgvPedidos("OrdCli", x).Value & "," & _
+                                                                "" & fechaCliente.ToString("{^yyyy/MM/dd}") & "," & _
+                                                                "0" & "," & _
+                                                                "" & fechaCliente.ToString("{^yyyy/MM/dd}") & "," & _
+                                                                "0" & ",.F.)")
+                    Else
+                        ClsFuncionesTK.ConsultaParametros("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo) VALUES (@p0,@p1,@p2,0,@p2,0,0)", folio, CLng(DgvPedidos("OrdCli", x).Value), fechaCliente.Date)
+                    End If
                 End If
             Next
 
@@ -119,7 +123,11 @@ Partial Public Class FrmVts01
             '''********************************************************************************************
             '''Hace un cero a la inflacion del documento
             '''********************************************************************************************
-            Call IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & idDetalle)
+            If sTipoSistema = "AdminPAQ" Then
+                Call IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & idDetalle)
+            Else
+                ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=@p0", idDetalle)
+            End If
 
             '''********************************************************************************************
             '''Proceso que libera el pedido
@@ -139,7 +147,11 @@ Partial Public Class FrmVts01
                 Select Case ban
                     Case 0, 3
                         Call seguimientos(8, "0")
-                        Call IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & idDetalle)
+                        If sTipoSistema = "AdminPAQ" Then
+                            Call IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & idDetalle)
+                        Else
+                            ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=@p0", idDetalle)
+                        End If
                         Call MsgBox("El cliente a excedido su límite de crédito")
                     Case 1
                         Call IClsLlenaControl.Mensaje(LblInfo, picMensajes, "Error durante el envío de mensajes, la operación solicitada no se realizará, favor de intentarlo nuevamente", 19)
@@ -180,7 +192,11 @@ Partial Public Class FrmVts01
                 Select Case ban
                     Case 0, 3
                         Call seguimientos(1, "0")
-                        Call IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & idDetalle)
+                        If sTipoSistema = "AdminPAQ" Then
+                            Call IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimpreso=1 WHERE Ciddocum01=" & idDetalle)
+                        Else
+                            ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=@p0", idDetalle)
+                        End If
                     Case 1
                         Call IClsLlenaControl.Mensaje(LblInfo, picMensajes, "Error durante el envío de mensajes, la operación solicitada no se realizará, favor de intentarlo nuevamente", 19)
                     Case 2
@@ -190,9 +206,9 @@ Partial Public Class FrmVts01
 
             Dim dtsPedidos As DataTable = IClsDevuelveDts.DevuelveDTS("E.Clave,S.Estado,S.Etiquetas,S.Agrupa_lot,S.Observacio",
                                                                       "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado ",
-                                                                      "WHERE Cfolio=" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & "AND E.ctipodoc=10", 48).Tables(0)
+                                                                      "WHERE Cfolio=" & folio.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND E.ctipodoc=10", 48).Tables(0)
             estatusPedido = dtsPedidos.Rows(0).Item(1)
-            LblEdo.Text = Trim(dtsPedidos.Rows(1).Item(2))
+            LblEdo.Text = Trim(dtsPedidos.Rows(0).Item(0))
 
         End If
     End Sub

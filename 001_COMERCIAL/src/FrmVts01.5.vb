@@ -273,14 +273,14 @@ Partial Public Class FrmVts01
             For i = 0 To DgvPedidos.RowCount - 1
                 ' The required date is rebuilt as "dd/MM/yyyy" text and reparsed with CDate under
                 ' the current culture, so this expects day-first dates.
-                Dim day As DateTime = FormatDateTime(CDate(DgvPedidos.Rows(i).Cells("DgvReqFech").Value), DateFormat.GeneralDate)
+                Dim day As DateTime = FormatDateTime(CDate(DgvPedidos.Rows(i).Cells("Column10").Value), DateFormat.GeneralDate)
 
                 Dim ddd As String = day.ToString("dd/MM/yyyy")
                 ' Days from order date to required date. E.g. 01/03 to 05/03 gives 4, which is
                 ' flagged when setting 14 is 7.
                 dias = DateDiff(DateInterval.Day, CDate(TxtFecha.Text), CDate(ddd))
                 If dias < CDbl(tiempo) Then
-                    qhubo = qhubo & DgvPedidos.Rows(i).Cells("DgvCodigo").Value & " " & DgvPedidos.Rows(i).Cells("Column2").Value & ControlChars.Cr
+                    qhubo = qhubo & DgvPedidos.Rows(i).Cells("Column1").Value & " " & DgvPedidos.Rows(i).Cells("Column2").Value & ControlChars.Cr
                     tol(cont) = dias
 
                     cont = cont + 1
@@ -296,7 +296,11 @@ Partial Public Class FrmVts01
 
                     ' Logs one row per flagged line with the days available (dias), not the days
                     ' missing, under the order folio and department 'Ventas'.
-                    IClsManttoTablas.operacion("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (" & Val(TxtNoPedido.Text) & ",'Ventas'," & tol(a) & ",{^" & Format(IClsLlenaControl.FechaServer, "yyyy/MM/dd") & "})")
+                    If sTipoSistema = "AdminPAQ" Then
+                        IClsManttoTablas.operacion("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (" & Val(TxtNoPedido.Text) & ",'Ventas'," & tol(a) & ",{^" & Format(IClsLlenaControl.FechaServer, "yyyy/MM/dd") & "})")
+                    Else
+                        ClsFuncionesTK.ConsultaParametros("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (@p0,'Ventas',@p1,@p2)", Val(TxtNoPedido.Text), tol(a), IClsLlenaControl.FechaServer.Date)
+                    End If
 
                 Next
 

@@ -423,7 +423,7 @@ Public Class VentasLiberacionTests
         BorraPedido(folio)
     End Sub
 
-    ' Embarque: con la contraseña equivocada sólo avisa; con la buena (cliente con crédito) envía el aviso
+    ' Embarque: con la contraseña equivocada no hace nada; con la buena (cliente con crédito) envía el aviso
     ' de la operación 29 y deja el pedido en el estado 14, marcado en admDocumentos.
     <Fact>
     Public Sub LiberacionEnviaElPedidoAEmbarques()
@@ -443,13 +443,13 @@ Public Class VentasLiberacionTests
             CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9390"
             Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
             Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
-            Dim info As Label = CType(Campo(frm, "LblInfo"), Label)
             ' el usuario pasa a la contraseña (el LostFocus del folio vuelve a cargar el pedido)
             CType(Campo(frm, "txtPwd"), TextBox).Focus()
             Pausa(0.3)
             CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
             Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-            Assert.Equal("Proporcione la contraseña correcta", info.Text)
+            Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9390).Rows)
+            Assert.False(buzon.Recibido)
             CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
             Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
             Pausa(0.5)
@@ -465,6 +465,48 @@ Public Class VentasLiberacionTests
             Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=14 AND ctipodoc=10")
             BorraPedidoDeDosPartidas(9390, 29)
+        End Try
+    End Sub
+    ' Producir: con la contraseña equivocada no hace nada; con la buena (las partidas ya tienen fecha del
+    ' cliente) avisa y envía por correo el pase a explosión de materiales, deja el pedido en el estado 1 y
+    ' quita su marca de crédito en admDocumentos.
+    <Fact>
+    Public Sub LiberacionMandaAProducirElPedido()
+        AbreEmpresaDemo()
+        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9392, 4)
+        Sql("UPDATE admDocumentos SET CIMPORTEEXTRA1=1 WHERE CIDDOCUMENTO=@p0", 9392)
+        Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc, fechaplan, movplan, tipo) VALUES (9392, 9392, @p0, 0, @p0, 0, 0), (9392, 9393, @p0, 0, @p0, 0, 0)", Today)
+        Dim concepto As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident=1 AND ctipodoc=10").Rows.Count = 0
+        If concepto Then SiembraEstado(1, "EN EXPLOSION", 10)
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Dim frm As New FrmVts01
+        Try
+            frm.Show()
+            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+            Pausa(0.5)
+            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9392"
+            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+            CType(Campo(frm, "txtPwd"), TextBox).Focus()
+            Pausa(0.3)
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
+            Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
+            Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)
+            Assert.False(buzon.Recibido)
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+            Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
+            Pausa(0.5)
+            Assert.Single(avisos, Function(a) a.StartsWith("El pedido: 9392 se envio al area"))
+            Assert.True(buzon.Recibido)
+            Assert.Equal(1, CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows(0)(0)))
+            Dim doc As DataRow = Sql("SELECT CIMPORTEEXTRA1, CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9392).Rows(0)
+            Assert.Equal({0, 1}, {CInt(doc(0)), CInt(doc(1))})
+        Finally
+            t.Stop()
+            frm.Close()
+            If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
+            BorraPedidoDeDosPartidas(9392, 4)
         End Try
     End Sub
 End Class

@@ -71,7 +71,12 @@ Partial Public Class FrmVts01
             For n = 0 To DgvPedidos.RowCount - 2
 
                 idProd = CInt(DgvPedidos.Item("Idprod", n).Value)
-                Dim precioLista As Double = CDbl(IClsDevuelveDts.DevuelveValor("cprecio1", "Mgw10005", "WHERE Cidprodu01=" & Me.DgvPedidos.Item("Idprod", n).Value, "S"))
+                Dim precioLista As Double
+                If sTipoSistema = "AdminPAQ" Then
+                    precioLista = CDbl(IClsDevuelveDts.DevuelveValor("cprecio1", "Mgw10005", "WHERE Cidprodu01=" & Me.DgvPedidos.Item("Idprod", n).Value, "S"))
+                Else
+                    precioLista = CDbl(ClsFuncionesTK.ConsultaParametros("SELECT CPRECIO1 FROM admProductos WHERE CIDPRODUCTO=@p0", idProd).Rows(0)(0))
+                End If
 
                 If precioLista = Nothing Then
                     cadena = cadena & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
@@ -175,19 +180,24 @@ Partial Public Class FrmVts01
         Dim fact As String
         For n = 0 To DgvPedidos.RowCount - 2
             idprd = DgvPedidos.Item("Idprod", n).Value
-            cantEnviada = CDbl(DgvPedidos.Item("Enviada", n).Value)
-            fact = DgvPedidos.Item("ID", n).Value
-            Dim factorEmpaque As Double = CDbl(IClsDevuelveDts.DevuelveValor("cimporte01", "MGW10005", "WHERE Cidprodu01 =" & idprd, "S"))
+            cantEnviada = CDbl(DgvPedidos.Item("Column3", n).Value)
+            fact = DgvPedidos.Item("Column1", n).Value
+            Dim factorEmpaque As Double
+            If sTipoSistema = "AdminPAQ" Then
+                factorEmpaque = CDbl(IClsDevuelveDts.DevuelveValor("cimporte01", "MGW10005", "WHERE Cidprodu01 =" & idprd, "S"))
+            Else
+                factorEmpaque = CDbl(ClsFuncionesTK.ConsultaParametros("SELECT CIMPORTEEXTRA1 FROM admProductos WHERE CIDPRODUCTO=@p0", CLng(idprd)).Rows(0)(0))
+            End If
             If factorEmpaque > 0 Then
                 Dim n1 As Double = cantEnviada
                 Dim n2 As Double = FormatNumber(cantEnviada / factorEmpaque, 1, -2, -2, -2)
                 Dim n3 As Integer = Math.Round(n2)
                 Dim n4 As Double = (n2 - n3)
                 If n4 <> 0 Then
-                    msg = msg & fact & Me.DgvPedidos.Item("Producto", n).Value & "La cantidad sugerida " & factorEmpaque * (n3 + 1) & Chr(13)
+                    msg = msg & fact & Me.DgvPedidos.Item("Column2", n).Value & "La cantidad sugerida " & factorEmpaque * (n3 + 1) & Chr(13)
                 End If
             Else
-                msg2 = msg2 & fact & Me.DgvPedidos.Item("Producto", n).Value & Chr(13)
+                msg2 = msg2 & fact & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
             End If
         Next
 

@@ -63,6 +63,8 @@ Public Class FrmPrincipal
         "G|M99000|Salir"}
 
     Public Sub New()
+        ' Un error que ningún manejador atrapa se avisa como lo hacen los manejadores del programa y la pantalla sigue abierta.
+        AddHandler Application.ThreadException, Sub(s, e) MsgBox(e.Exception.Message)
         Text = "LORLEREL i® PRODUCCION"
         WindowState = FormWindowState.Maximized
         Dim grupo As ToolStripMenuItem = Nothing

@@ -92,7 +92,7 @@ Public Class InicioTests
     End Sub
 
     ' Una pantalla que no puede abrirse aquí (FrmPln02, runtime de protección) avisa su error y el
-    ' programa sigue con la ventana principal habilitada.
+    ' programa sigue con la ventana principal habilitada; también se avisa un error que no atrapa un manejador.
     <Fact>
     Public Sub ElMenuSigueSiUnaPantallaFallaAlAbrir()
         AbreEmpresaDemo()
@@ -105,6 +105,12 @@ Public Class InicioTests
         End Using
         Assert.Single(avisos)
         Assert.True(Principal.Enabled)
+        ' Un error que un manejador de pantalla no atrapa (WinForms lo pasa a ThreadException) se avisa con su texto.
+        Using CierraAvisos(avisos)
+            Application.OnThreadException(New InvalidOperationException("falla en un manejador"))
+            Espera(Function() avisos.Count = 2)
+        End Using
+        Assert.Equal("falla en un manejador", avisos(1))
     End Sub
 
     <Fact>

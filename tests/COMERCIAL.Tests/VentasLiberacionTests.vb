@@ -41,6 +41,15 @@ Public Class VentasLiberacionTests
         Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", folio)
     End Sub
 
+    ' Abre la liberación (espera su carga en segundo plano) y teclea el folio del pedido, como el usuario.
+    Private Shared Sub AbreConPedido(frm As FrmVts01, folio As String)
+        frm.Show()
+        Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+        Pausa(0.5)
+        CType(Campo(frm, "TxtNoPedido"), TextBox).Text = folio
+        Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+    End Sub
+
     Private Shared Sub SiembraEstado(ident As Integer, clave As String, ctipodoc As Integer)
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=@p1", ident, ctipodoc)
         Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc) VALUES (@p0, @p1, @p1, 'Tesoreria', @p2)", ident, clave, ctipodoc)
@@ -199,11 +208,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = CierraAvisos(avisos)
         Dim frm As New FrmVts01
         Try
-            frm.Show()
-            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
-            Pausa(0.5)
-            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9381"
-            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            AbreConPedido(frm, "9381")
             Assert.Empty(avisos)
             Assert.Equal("100.00", CType(Campo(frm, "TxtNeto"), TextBox).Text)
             Assert.Equal("116.00", CType(Campo(frm, "TxtTotal"), TextBox).Text)
@@ -249,11 +254,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = Contesta("Deseas cancelar", DialogResult.Yes, avisos)
         Dim frm As New FrmVts01
         Try
-            frm.Show()
-            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
-            Pausa(0.5)
-            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9384"
-            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            AbreConPedido(frm, "9384")
             Dim info As Label = CType(Campo(frm, "LblInfo"), Label)
             Assert.True(CType(Campo(frm, "txtPwd"), TextBox).Enabled)
             For Each caso In {New With {.limite = 50, .texto = "El cliente a excedido su limite de crédito..."}, New With {.limite = 1000000, .texto = "El cliente tiene autorización de crédito"}}
@@ -343,11 +344,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = Contesta("Desea suspender", DialogResult.Yes, avisos)
         Dim frm As New FrmVts01
         Try
-            frm.Show()
-            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
-            Pausa(0.5)
-            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9386"
-            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            AbreConPedido(frm, "9386")
             Dim solicitar As Button = CType(Campo(frm, "BtnSolicitud"), Button)
             Assert.True(solicitar.Enabled)
             solicitar.Focus()
@@ -437,11 +434,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = CierraAvisos(avisos)
         Dim frm As New FrmVts01
         Try
-            frm.Show()
-            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
-            Pausa(0.5)
-            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9390"
-            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            AbreConPedido(frm, "9390")
             Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
             ' el usuario pasa a la contraseña (el LostFocus del folio vuelve a cargar el pedido)
             CType(Campo(frm, "txtPwd"), TextBox).Focus()
@@ -482,11 +475,7 @@ Public Class VentasLiberacionTests
         Dim t As Timer = CierraAvisos(avisos)
         Dim frm As New FrmVts01
         Try
-            frm.Show()
-            Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
-            Pausa(0.5)
-            CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9392"
-            Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+            AbreConPedido(frm, "9392")
             Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
             CType(Campo(frm, "txtPwd"), TextBox).Focus()
             Pausa(0.3)

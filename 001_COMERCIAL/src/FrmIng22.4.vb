@@ -374,9 +374,9 @@ Partial Public Class FrmIng22
         ' Items are cleared before binding because a bound ComboBox does not allow direct changes
         ' to Items.
         Me.cbTipoCupon.Items.Clear()
-        cbTipoCupon.DataSource = iClsDevuelveDts.DevuelveDTS("distinct Tipo, Descrip", "tblEtiqueta", "Where 1=1 order by Tipo").Tables(NUMERO_CERO)
         cbTipoCupon.ValueMember = "Tipo"
         cbTipoCupon.DisplayMember = "Descrip"
+        cbTipoCupon.DataSource = iClsDevuelveDts.DevuelveDTS("distinct Tipo, Descrip", "tblEtiqueta", "Where 1=1 order by Tipo").Tables(NUMERO_CERO)
     End Sub
 
 End Class

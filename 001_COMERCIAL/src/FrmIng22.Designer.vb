@@ -176,11 +176,11 @@ Partial Class FrmIng22
         Me.grbEncabezado.Controls.Add(Me.Label2)
         Me.grbEncabezado.Controls.Add(Me.TxtIdProd)
         Me.grbEncabezado.Controls.Add(Me.TxtIdDocto)
-        Me.grbEncabezado.Controls.Add(Me.Panel4)
         Me.grbEncabezado.Controls.Add(Me.TxtPzaxBulto)
+        Me.grbEncabezado.Controls.Add(Me.Panel4)
         Me.grbEncabezado.Controls.Add(Me.Label8)
-        Me.grbEncabezado.Controls.Add(Me.Panel3)
         Me.grbEncabezado.Controls.Add(Me.TxtTotalProducir)
+        Me.grbEncabezado.Controls.Add(Me.Panel3)
         Me.grbEncabezado.Controls.Add(Me.Label6)
         Me.grbEncabezado.Controls.Add(Me.Panel1)
         Me.grbEncabezado.Controls.Add(Me.TxtCodigoProducto)
@@ -188,8 +188,8 @@ Partial Class FrmIng22
         Me.grbEncabezado.Controls.Add(Me.btnFolio)
         Me.grbEncabezado.Controls.Add(Me.Panel11)
         Me.grbEncabezado.Controls.Add(Me.TxtNombreProducto)
-        Me.grbEncabezado.Controls.Add(Me.Panel10)
         Me.grbEncabezado.Controls.Add(Me.TxtFolio)
+        Me.grbEncabezado.Controls.Add(Me.Panel10)
         Me.grbEncabezado.Controls.Add(Me.Label5)
         Me.grbEncabezado.Controls.Add(Me.Label4)
         Me.grbEncabezado.Location = New System.Drawing.Point(2, 28)
@@ -681,7 +681,7 @@ Partial Class FrmIng22
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(-346, 26)
+        Me.Panel4.Location = New System.Drawing.Point(420, 52)
         Me.Panel4.Name = "Panel4"
         Me.Panel4.Size = New System.Drawing.Size(177, 21)
         Me.Panel4.TabIndex = 9
@@ -690,7 +690,7 @@ Partial Class FrmIng22
         '
         Me.TxtPzaxBulto.BackColor = System.Drawing.SystemColors.Control
         Me.TxtPzaxBulto.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TxtPzaxBulto.Location = New System.Drawing.Point(-345, 33)
+        Me.TxtPzaxBulto.Location = New System.Drawing.Point(421, 56)
         Me.TxtPzaxBulto.Name = "TxtPzaxBulto"
         Me.TxtPzaxBulto.Size = New System.Drawing.Size(175, 13)
         Me.TxtPzaxBulto.TabIndex = 4
@@ -700,7 +700,7 @@ Partial Class FrmIng22
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label8.Location = New System.Drawing.Point(-339, 18)
+        Me.Label8.Location = New System.Drawing.Point(420, 36)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(79, 13)
         Me.Label8.TabIndex = 9
@@ -709,7 +709,7 @@ Partial Class FrmIng22
         'Panel3
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Location = New System.Drawing.Point(417, -52)
+        Me.Panel3.Location = New System.Drawing.Point(230, 52)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(180, 22)
         Me.Panel3.TabIndex = 4
@@ -719,7 +719,7 @@ Partial Class FrmIng22
         Me.TxtTotalProducir.BackColor = System.Drawing.SystemColors.Control
         Me.TxtTotalProducir.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TxtTotalProducir.Enabled = False
-        Me.TxtTotalProducir.Location = New System.Drawing.Point(419, -37)
+        Me.TxtTotalProducir.Location = New System.Drawing.Point(231, 56)
         Me.TxtTotalProducir.Name = "TxtTotalProducir"
         Me.TxtTotalProducir.Size = New System.Drawing.Size(178, 13)
         Me.TxtTotalProducir.TabIndex = 15
@@ -729,7 +729,7 @@ Partial Class FrmIng22
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
         Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label6.Location = New System.Drawing.Point(430, -51)
+        Me.Label6.Location = New System.Drawing.Point(230, 36)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(102, 13)
         Me.Label6.TabIndex = 24
@@ -800,7 +800,7 @@ Partial Class FrmIng22
         'Panel10
         '
         Me.Panel10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel10.Location = New System.Drawing.Point(-8, 5)
+        Me.Panel10.Location = New System.Drawing.Point(120, 52)
         Me.Panel10.Name = "Panel10"
         Me.Panel10.Size = New System.Drawing.Size(95, 21)
         Me.Panel10.TabIndex = 7
@@ -810,7 +810,7 @@ Partial Class FrmIng22
         Me.TxtFolio.BackColor = System.Drawing.SystemColors.Control
         Me.TxtFolio.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TxtFolio.Enabled = False
-        Me.TxtFolio.Location = New System.Drawing.Point(-13, 13)
+        Me.TxtFolio.Location = New System.Drawing.Point(121, 56)
         Me.TxtFolio.Name = "TxtFolio"
         Me.TxtFolio.Size = New System.Drawing.Size(94, 13)
         Me.TxtFolio.TabIndex = 1
@@ -831,7 +831,7 @@ Partial Class FrmIng22
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
         Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label4.Location = New System.Drawing.Point(-2, -4)
+        Me.Label4.Location = New System.Drawing.Point(120, 36)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(71, 13)
         Me.Label4.TabIndex = 2
@@ -933,7 +933,7 @@ Partial Class FrmIng22
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(347, 110)
+        Me.pnlMsg.Location = New System.Drawing.Point(347, 270)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(297, 22)
         Me.pnlMsg.TabIndex = 8
@@ -1158,7 +1158,7 @@ Partial Class FrmIng22
         DataGridViewCellStyle12.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DgvCupones.DefaultCellStyle = DataGridViewCellStyle12
-        Me.DgvCupones.Location = New System.Drawing.Point(-998, 183)
+        Me.DgvCupones.Location = New System.Drawing.Point(4, 40)
         Me.DgvCupones.Name = "DgvCupones"
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle13.BackColor = System.Drawing.SystemColors.Control
@@ -1170,7 +1170,7 @@ Partial Class FrmIng22
         Me.DgvCupones.RowHeadersDefaultCellStyle = DataGridViewCellStyle13
         Me.DgvCupones.RowHeadersVisible = False
         Me.DgvCupones.RowHeadersWidth = 27
-        Me.DgvCupones.Size = New System.Drawing.Size(-6, 51)
+        Me.DgvCupones.Size = New System.Drawing.Size(976, 208)
         Me.DgvCupones.TabIndex = 30
         '
         'cod_barra
@@ -1322,7 +1322,7 @@ Partial Class FrmIng22
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Blue
-        Me.Label11.Location = New System.Drawing.Point(-995, 268)
+        Me.Label11.Location = New System.Drawing.Point(820, 273)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(48, 13)
         Me.Label11.TabIndex = 30
@@ -1331,7 +1331,7 @@ Partial Class FrmIng22
         'txtPwd
         '
         Me.txtPwd.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.txtPwd.Location = New System.Drawing.Point(874, -37)
+        Me.txtPwd.Location = New System.Drawing.Point(874, 270)
         Me.txtPwd.Name = "txtPwd"
         Me.txtPwd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPwd.Size = New System.Drawing.Size(104, 20)

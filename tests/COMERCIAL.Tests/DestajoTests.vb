@@ -129,6 +129,56 @@ Public Class DestajoTests
             End Sub)
     End Sub
 
+    ' Cupón productivo (FrmIng22): abre con el tipo del primer cupón de tblEtiqueta, F3 lista la orden
+    ' con su seguimiento, la elección llena producto y total, las piezas por bulto dan los bultos, y Guardar con otra contraseña no crea cupones.
+    <Fact>
+    Public Sub CuponProductivoEligeLaOrdenYPideLaContrasena()
+        AbreEmpresaDemo()
+        BorraOrdenDeCupones()
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9321, 'P9321', 'PROCESO 9321')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9321, 'A9321', 'CORTE 9321', 2.5, 15, 1, 9321), (9322, 'A9322', 'COSTURA 9322', 3, 20, 1, 9321)")
+        Sql("INSERT INTO tblasignacion (idasig, idactivida, secuencia, costo, idprodu01) VALUES (9321, 9321, 1, 2.5, 2), (9322, 9322, 2, 3, 2)")
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (9321, '', 'EN PRODUCCION 9321', '', 9321, 0)")
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9321, 9321, 'OP', '')")
+        Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) " &
+            "VALUES (9321, '0', 'MP001', 2, 1, 25, 25, 9321, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
+        Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9321, 1, 'CUPON PRODUCTIVO 9321', 'CP', 110, 51)")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmIng22
+                frm.Show()
+                Assert.Equal("1", CType(Campo(frm, "lblIdTipoCupon"), Label).Text)
+                Using EligeEnBusqueda("9321A01->OP", avisos)
+                    Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                Assert.Equal("9321", CType(Campo(frm, "TxtIdDocto"), TextBox).Text)
+                Assert.Equal("MP001", CType(Campo(frm, "TxtCodigoProducto"), TextBox).Text)
+                Assert.Equal("25", CType(Campo(frm, "TxtTotalProducir"), TextBox).Text)
+                CType(Campo(frm, "TxtPzaxBulto"), TextBox).Text = "10"
+                Llama(frm, "TxtPzaxBulto_KeyUp", frm, New KeyEventArgs(Keys.D0))
+                Assert.Equal("3", CType(Campo(frm, "txtTotalBultos"), TextBox).Text)
+                CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                Assert.Equal("Proporcione la contraseña correcta", CType(Campo(frm, "LblInfo"), Label).Text.Trim)
+                Assert.Equal(0, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
+            End Using
+        Finally
+            BorraOrdenDeCupones()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraOrdenDeCupones()
+        Sql("DELETE FROM tblcupones WHERE id_docto = 9321")
+        Sql("DELETE FROM planea_produccion WHERE ident = 9321")
+        Sql("DELETE FROM seguimiento WHERE cfolio = 9321")
+        Sql("DELETE FROM tblconceptostk WHERE ident = 9321")
+        Sql("DELETE FROM tblasignacion WHERE idasig IN (9321, 9322)")
+        Sql("DELETE FROM tblactividades WHERE idactivid IN (9321, 9322)")
+        Sql("DELETE FROM procesos WHERE id_pross = 9321")
+        Sql("DELETE FROM tblEtiqueta WHERE Id = 9321")
+    End Sub
+
     ' La celda del clic en la rejilla de la etiqueta es la que Supr borra (FrmEti01_KeyDown lee
     ' lblCoordenada y lblControl).
     <Fact>

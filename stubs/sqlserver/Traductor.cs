@@ -188,6 +188,8 @@ class Traductor
                 {
                     var nom = fc.FunctionName.Value.ToLowerInvariant();
                     if (nom == "isnull" && fc.Parameters.Count == 1) return $"({Rinde(fc.Parameters[0], o)} IS NULL)";
+                    // ISNULL takes the first argument's type: a whole-number default becomes a literal of that type (isnull(max(textcol), 0))
+                    if (nom == "isnull" && fc.Parameters.Count == 2 && fc.Parameters[1] is IntegerLiteral il) return $"coalesce({Rinde(fc.Parameters[0], o)}, '{il.Value}')";
                     nom = nom switch { "isnull" => "coalesce", "len" => "tsql.len", "getdate" => "tsql.getdate", "format" => "tsql.format", "char" or "nchar" => "chr", _ => nom };
                     return nom + RindeRango(fc.FunctionName.StartOffset + fc.FunctionName.FragmentLength, fc.StartOffset + fc.FragmentLength, o);
                 });

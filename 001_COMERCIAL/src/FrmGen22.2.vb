@@ -187,6 +187,6 @@ Partial Public Class FrmGen22
     End Function
 
     Private Sub btnProducto_Click(sender As System.Object, e As System.EventArgs) Handles btnProducto.Click
-        buscaOperador(txtCodOper, 4)
+        buscaOperador(txtCodOper, 0)
     End Sub
 End Class

@@ -98,6 +98,28 @@ Public Class DestajoTests
         Assert.Equal(jornada, CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text))
     End Sub
 
+    ' El F3 del operario (btnProducto) llena el operario, no el capturista.
+    <Fact>
+    Public Sub AsignacionDeCuponesEligeAlOperario()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tbloperarios WHERE idoperario = 9231")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9231, 'OP9231', 'OPERARIO 9231', 0)")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As FrmGen22 = AbreAsignacion()
+                Using EligeEnBusqueda("OP9231", avisos)
+                    Llama(frm, "btnProducto_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                Assert.Equal("OP9231", CType(Campo(frm, "txtCodOper"), TextBox).Text)
+                Assert.Equal("OPERARIO 9231", CType(Campo(frm, "txtNomOper"), TextBox).Text)
+                Assert.Equal("", CType(Campo(frm, "txtOpeCap"), TextBox).Text)
+            End Using
+        Finally
+            Sql("DELETE FROM tbloperarios WHERE idoperario = 9231")
+        End Try
+    End Sub
+
     ' Grabar lee cada cupón escaneado como lo agrega la captura (fecha de movimiento en la columna 11,
     ' de trabajo en la 12, estatus "0" en la 8) y graba los dos en tblcapturaoper.
     <Fact>

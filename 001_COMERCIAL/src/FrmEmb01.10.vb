@@ -237,9 +237,9 @@ Partial Public Class FrmEmb01
             txtFolio.Text = Me.cmbFolio.Text
             Me.cmbFolio.Visible = False
             'hay que hacer un update de los demas folios. 
-            For i As Integer = 0 To Me.dgvEmbarques.Rows.Count - 5
+            For i As Integer = 0 To Me.dgvEmbarques.Rows.Count - 1
 
-                IClsManttoTablas.operacion("UPDATE Mov_embarque SET Folio =" & Val(txtFolio.Text) & "WHERE Idmov =" & Me.dgvEmbarques.Rows(i).Cells(11).Value)
+                IClsManttoTablas.operacion("UPDATE Mov_embarque SET Folio =" & Val(txtFolio.Text) & "WHERE idemb =" & Me.dgvEmbarques.Rows(i).Cells("cIdMov").Value)
 
             Next
             Me.dgvEmbarques.Rows.Clear()

@@ -174,7 +174,7 @@ Partial Public Class FrmEmb01
                     ' Every loaded line starts marked for backorder.
                     dgvEmbarques.Rows(i).Cells("Backorder").Value = "1"
 
-                    dgvEmbarques.Rows(i).Cells("cIdMov").Value = dtDigesto(j).Item("Idmov").ToString
+                    dgvEmbarques.Rows(i).Cells("cIdMov").Value = dtDigesto(j).Item("idemb").ToString
                     dgvEmbarques.Rows(i).Cells("cidPartida").Value = dtDigesto(j).Item("Identpar").ToString
 
                     dgvEmbarques.Rows(i).Cells("cidalmacen").Value = dtDigesto(j).Item("Cidalmacen").ToString

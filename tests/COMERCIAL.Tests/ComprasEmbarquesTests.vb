@@ -555,4 +555,44 @@ Public Class ComprasEmbarquesTests
             BorraPedidoAEmbarcar(agregados)
         End Try
     End Sub
+
+    ' Mover a folio: las partidas cargadas de una hoja pasan al folio abierto que se escoge (por su
+    ' idemb) y la hoja muestra el folio nuevo.
+    <Fact>
+    Public Sub MoverAFolioPasaLasPartidasAlFolioEscogido()
+        AbreEmpresaDemo()
+        BorraHojasAMover()
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (9831,'Torton 9831','TT-9831',2,1)")
+        For Each folio As Integer In {9831, 9832}
+            Sql("INSERT INTO doc_embarque (Folio,Fecha,Unidad,Elaboro,Instruccio,Estatus) VALUES (@p0,@p1,9831,'Luis','Andén 3',0)", folio, New Date(2030, 3, 5))
+        Next
+        For Each lote As String In {"L9831", "L9832"}
+            Sql("INSERT INTO mov_embarque (folio,empresa,pedido,encabezado,idclien01,crazonso01,pedidocli,cidprodu01,cnombrep01,lote,op,cantidad,formaemp,piezasemp,observacio,movorigen,statusemb,tipoemb,partida,smaquila,cidalmacen,movfinal,identpar) " &
+                "VALUES (9831,'',9831,'',1,'CLIENTE 9831','OC-9831',1,'PRODUCTO 9831',@p0,'',10,'Caja',5,'',0,0,0,'01',0,1,0,0)", lote)
+        Next
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
+                hoja.Show()
+                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                hoja.txtFolio.Text = "9831"
+                Llama(hoja, "despliega")
+                Dim combo As ComboBox = CType(Campo(hoja, "cmbFolio"), ComboBox)
+                combo.Items.Add("9832")
+                combo.SelectedIndex = 0
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                Assert.Equal(2, Sql("SELECT lote FROM mov_embarque WHERE folio=9832").Rows.Count)
+                Assert.Equal(0, Sql("SELECT lote FROM mov_embarque WHERE folio=9831").Rows.Count)
+                Assert.Equal("9832", hoja.txtFolio.Text)
+            End Using
+        Finally
+            BorraHojasAMover()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraHojasAMover()
+        Sql("DELETE FROM mov_embarque WHERE pedido=9831")
+        Sql("DELETE FROM doc_embarque WHERE Folio IN (9831, 9832)")
+        Sql("DELETE FROM cat_unidades WHERE Unidad=9831")
+    End Sub
 End Class

@@ -71,14 +71,19 @@ Partial Public Class FrmVts01
             For n = 0 To DgvPedidos.RowCount - 2
 
                 idProd = CInt(DgvPedidos.Item("Idprod", n).Value)
-                Dim precioLista As Double = CDbl(IClsDevuelveDts.DevuelveValor("cprecio1", "Mgw10005", "WHERE Cidprodu01=" & Me.DgvPedidos.Item("Idprod", n).Value, "S"))
-
-                If precioLista = Nothing Then
-                    cadena = cadena & Me.DgvPedidos.Item("Producto", n).Value & Chr(13)
+                Dim precioLista As Double
+                If sTipoSistema = "AdminPAQ" Then
+                    precioLista = CDbl(IClsDevuelveDts.DevuelveValor("cprecio1", "Mgw10005", "WHERE Cidprodu01=" & Me.DgvPedidos.Item("Idprod", n).Value, "S"))
+                Else
+                    precioLista = CDbl(ClsFuncionesTK.ConsultaParametros("SELECT CPRECIO1 FROM admProductos WHERE CIDPRODUCTO=@p0", idProd).Rows(0)(0))
                 End If
 
-                If precioLista <> Me.DgvPedidos.Item("Enviada", n).Value Then
-                    cadena2 = cadena2 & Me.DgvPedidos.Item("Producto", n).Value & Chr(13)
+                If precioLista = Nothing Then
+                    cadena = cadena & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
+                End If
+
+                If precioLista <> Me.DgvPedidos.Item("Column4", n).Value Then
+                    cadena2 = cadena2 & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
                 End If
 
             Next
@@ -107,7 +112,7 @@ Partial Public Class FrmVts01
 
                 idProd = CInt(Me.DgvPedidos.Item("Idprod", n).Value)
                 precioAdmin = IClsDevuelveDts.DevuelveValor("precio_m", "lista", "WHERE cidclien01 =" & idCli & " AND cidprodu01 =" & idProd, "S")
-                Dim importe As Double = CDbl(Me.DgvPedidos.Item("Enviada", n).Value)
+                Dim importe As Double = CDbl(Me.DgvPedidos.Item("Column4", n).Value)
 
                 If precioAdmin <> "NULL" Then
                     If CDbl(precioAdmin) > 0 Then
@@ -118,7 +123,7 @@ Partial Public Class FrmVts01
                                 carta = IClsDevuelveDts.DevuelveValor("carta_a", "lista", "WHERE cidclien01 =" & idCli & " AND cidprodu01 =" & idProd, "S")
 
                                 If carta = "NULL" Or carta = "False" Then
-                                    MsgBox("El producto :" & Me.DgvPedidos.Item("Producto", n).Value & " no cuenta con carta de aprobación", , "ERROR")
+                                    MsgBox("El producto :" & Me.DgvPedidos.Item("Column2", n).Value & " no cuenta con carta de aprobación", , "ERROR")
                                     bnd = 2
                                     Return bnd
                                 End If
@@ -133,12 +138,12 @@ Partial Public Class FrmVts01
                             End If
                             bnd = 0
                         Else
-                            MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Producto", n).Value & " del pedido es diferente a la lista de precio de RenvoRo")
+                            MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Column2", n).Value & " del pedido es diferente a la lista de precio de RenvoRo")
                             bnd = 3
                             Return bnd
                         End If
                     Else
-                        MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Producto", n).Value & " del pedido es 0 en la lista de precio de RenvoRo", , "ERROR")
+                        MsgBox("El precio del producto: " & Me.DgvPedidos.Item("Column2", n).Value & " del pedido es 0 en la lista de precio de RenvoRo", , "ERROR")
                         bnd = 4
                         Return bnd
                     End If
@@ -175,19 +180,24 @@ Partial Public Class FrmVts01
         Dim fact As String
         For n = 0 To DgvPedidos.RowCount - 2
             idprd = DgvPedidos.Item("Idprod", n).Value
-            cantEnviada = CDbl(DgvPedidos.Item("Enviada", n).Value)
-            fact = DgvPedidos.Item("ID", n).Value
-            Dim factorEmpaque As Double = CDbl(IClsDevuelveDts.DevuelveValor("cimporte01", "MGW10005", "WHERE Cidprodu01 =" & idprd, "S"))
+            cantEnviada = CDbl(DgvPedidos.Item("Column3", n).Value)
+            fact = DgvPedidos.Item("Column1", n).Value
+            Dim factorEmpaque As Double
+            If sTipoSistema = "AdminPAQ" Then
+                factorEmpaque = CDbl(IClsDevuelveDts.DevuelveValor("cimporte01", "MGW10005", "WHERE Cidprodu01 =" & idprd, "S"))
+            Else
+                factorEmpaque = CDbl(ClsFuncionesTK.ConsultaParametros("SELECT CIMPORTEEXTRA1 FROM admProductos WHERE CIDPRODUCTO=@p0", CLng(idprd)).Rows(0)(0))
+            End If
             If factorEmpaque > 0 Then
                 Dim n1 As Double = cantEnviada
                 Dim n2 As Double = FormatNumber(cantEnviada / factorEmpaque, 1, -2, -2, -2)
                 Dim n3 As Integer = Math.Round(n2)
                 Dim n4 As Double = (n2 - n3)
                 If n4 <> 0 Then
-                    msg = msg & fact & Me.DgvPedidos.Item("Producto", n).Value & "La cantidad sugerida " & factorEmpaque * (n3 + 1) & Chr(13)
+                    msg = msg & fact & Me.DgvPedidos.Item("Column2", n).Value & "La cantidad sugerida " & factorEmpaque * (n3 + 1) & Chr(13)
                 End If
             Else
-                msg2 = msg2 & fact & Me.DgvPedidos.Item("Producto", n).Value & Chr(13)
+                msg2 = msg2 & fact & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
             End If
         Next
 

@@ -184,6 +184,10 @@ Public Class DestajoTests
                 Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                 Assert.Equal("Proporcione la contraseña correcta", CType(Campo(frm, "LblInfo"), Label).Text.Trim)
                 Assert.Equal(0, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
+                ' Con la contraseña: un cupón por bulto (10, 10 y 5 piezas) y actividad, desde el folio de cupones de la configuración.
+                CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                Assert.Equal(6, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
             End Using
         Finally
             BorraOrdenDeCupones()
@@ -192,6 +196,7 @@ Public Class DestajoTests
 
     Private Shared Sub BorraOrdenDeCupones()
         Sql("DELETE FROM tblcupones WHERE id_docto = 9321")
+        Sql("DELETE FROM tblBitacora_Cupones WHERE id_doc = 9321")
         Sql("DELETE FROM planea_produccion WHERE ident = 9321")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9321")
         Sql("DELETE FROM tblconceptostk WHERE ident = 9321")

@@ -134,7 +134,7 @@ Partial Public Class FrmCos01
             Hoja.range(Hoja.Cells(renExcel - 3, colEx), Hoja.Cells(renExcel - 3, colExcel)).Interior.Color = System.Drawing.ColorTranslator.ToWin32(System.Drawing.Color.SteelBlue)
 
         Else
-            Hoja.range(Hoja.Cells(renExcel - 1, colEx), Hoja.Cells(renExcel - 3, colExcel - 7)).Interior.Color = System.Drawing.ColorTranslator.ToWin32(System.Drawing.Color.SteelBlue)
+            Hoja.range(Hoja.Cells(renExcel - 1, colEx), Hoja.Cells(renExcel - 3, colExcel)).Interior.Color = System.Drawing.ColorTranslator.ToWin32(System.Drawing.Color.SteelBlue)
 
         End If
 

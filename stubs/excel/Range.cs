@@ -40,7 +40,7 @@ namespace Microsoft.Office.Interop.Excel
 
         private IXLCell Primera { get { return Ws.Cell(F1, C1); } }
 
-        // Default member: Cells(r, c), Rows(i), Columns(i | "D:D"), Range("A1:B2")(i).
+        // Default member: Cells(r, c) (c a number or a column letter), Rows(i), Columns(i | "D:D"), Range("A1:B2")(i).
         public object this[object RowIndex, object ColumnIndex = null]
         {
             get { return Elemento(RowIndex, ColumnIndex); }
@@ -50,7 +50,7 @@ namespace Microsoft.Office.Interop.Excel
         private object Elemento(object fila, object columna)
         {
             if (columna != null)
-                return Celda(F1 + Convert.ToInt32(fila) - 1, C1 + Convert.ToInt32(columna) - 1);
+                return Celda(F1 + Convert.ToInt32(fila) - 1, C1 + (columna is string ? XLHelper.GetColumnNumberFromLetter((string)columna) : Convert.ToInt32(columna)) - 1);
             var texto = fila as string;
             if (texto != null)
             {

@@ -103,9 +103,6 @@ Partial Public Class FrmCos01
             If datagrid.Columns(a).Visible = True Then
                 Hoja.Cells.Item(renExcel, colExcel) = datagrid.Columns(a).HeaderText
                 Hoja.range(Hoja.Cells(renExcel, colExcel), Hoja.Cells(renExcel, colExcel)).Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(240, 240, 240))
-                ' titulo is reassigned for each visible column, so the caller's variable ends up
-                ' holding the last visible header.
-                titulo = datagrid.Columns(a).HeaderText
                 If a = datagrid.ColumnCount - 1 Then
                     If tituloPorcent = 1 Then
 

@@ -323,6 +323,39 @@ Public Class CostosTests
         BorraEstructura()
     End Sub
 
+    ' Trabajo (Simulador, Exportar): tras Calcular de un producto sin materia prima ni empaque,
+    ' Exportar escribe el libro con el producto y los encabezados de cada bloque bajo su título (el
+    ' de materia prima desde la columna A; antes pedía la columna 0 y terminaba en un aviso), y los
+    ' títulos de la pantalla quedan como estaban.
+    <Fact>
+    Public Sub SimuladorExportaUnLibro()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9745, 9746)")
+        Dim avisos As New List(Of String)
+        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
+            frm.Show()
+            frm.tsbNuevo.PerformClick()
+            frm.txtCodigoP.Text = "PT9744"
+            frm.txtCodigoP.Focus()
+            frm.txtCantidad.Focus()
+            frm.txtCantidad.Text = "100"
+            frm.TsbCalcular.PerformClick()
+            frm.tsbExporta.PerformClick()
+            Assert.Equal({"Componentes del Producto", "Materia Prima y Servicios"}, {frm.lblComponentes.Text, frm.lblMatPri.Text})
+        End Using
+        BorraEstructura()
+        Assert.Empty(avisos)
+        Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f))
+        Using xl As New ClosedXML.Excel.XLWorkbook(libro)
+            Dim hoja = xl.Worksheet(1)
+            Assert.Equal("PT9744 --> PRODUCTO COSTEADO", hoja.Cell("D1").GetString())
+            Assert.Equal("Materia Prima y Servicios", hoja.Cell("A3").GetString())
+            Assert.Equal({"Código", "Nombre", "Factor", "U. Medida", "Costo", "Importe M.P."}, Enumerable.Range(1, 6).Select(Function(c) hoja.Cell(5, c).GetString()).ToArray())
+        End Using
+    End Sub
+
     ' Trabajo (Simulador, Hoj. Indirecto): sin procesos la condición no elige ninguno (antes la hoja
     ' terminaba el programa); tras Calcular elige el proceso P9744 y FrmCos06 arma un grupo por
     ' centro de costo activo con el producto y su cantidad.

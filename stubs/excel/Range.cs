@@ -138,6 +138,8 @@ namespace Microsoft.Office.Interop.Excel
             if (v is string)
             {
                 var s = (string)v;
+                // Text that starts with "=" is a formula, as Excel takes it.
+                if (s.Length > 1 && s[0] == '=') { celda.FormulaA1 = s.Substring(1); return; }
                 double n;
                 if (celda.Style.NumberFormat.Format != "@" && s.Trim().Length > 0 &&
                     double.TryParse(s, NumberStyles.Number, CultureInfo.CurrentCulture, out n))

@@ -166,6 +166,58 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' Trabajo: FrmAmp03 Sustituir. La mezcla MP001 de la orden tiene por sustituta MP002 (cat_sustitutos,
+    ' factor 1) con su estructura óptima de dos materias primas: al sustituir, la mezcla vieja y su hijo
+    ' salen de planea_produccion y entran la mezcla nueva (cantidad 5 + merma 5 %) y sus hijos.
+    <Fact>
+    Public Sub SustitucionDeMezclasCambiaLaMezclaDeLaOrden()
+        AbreEmpresaDemo()
+        Dim avisos As New List(Of String)
+        Try
+            BorraOrdenMezcla()
+            For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 4}, New Object() {"MP001", "MP002", 3, 3}}
+                Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
+                    "VALUES (9405, 'OP01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026-12-01', '2026-12-02')", renglon(0), renglon(1), renglon(2), renglon(3))
+            Next
+            Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9405, 21, 'OP', '')")
+            ' La fecha de la mezcla (CFECCOSEX1 de admProductos) que el anfitrión siempre llena.
+            Sql("UPDATE admProductos SET CFECCOSEX1 = '20261231' WHERE CIDPRODUCTO = 2")
+            Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('SMZ', 'SUSTITUCION DE MEZCLA', 0.05)")
+            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 2, 3, 1)")
+            For Each renglon In {New Object() {"0", "MZ-MP002", 3, 1, 1}, New Object() {"MZ-MP002", "MP001", 2, 3, 0.6}, New Object() {"MZ-MP002", "MP002", 3, 3, 0.4}}
+                Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) " &
+                    "VALUES (@p0, @p1, @p1, @p2, 0, @p1, 0, 0, @p3, '1', @p4, 'SMZ', 1, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
+            Next
+            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
+                frm.Show()
+                Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
+                frm.txtCProduccion.Text = "9405OP01-000000001->OP"
+                Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                Dim sustituta = frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("codigoMzS").Value).Trim = "MP002")
+                frm.dgvMezclasS.CurrentCell = sustituta.Cells("codigoMzS")
+                sustituta.Selected = True
+                frm.tstSustituir.PerformClick()
+                Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso frm.tstSustituir.Enabled)
+                Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
+            End Using
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim dt = Sql("SELECT padre, codigo, idprodu01, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY ident")
+            Assert.Equal({"0 PT001 1 5", "PT001 MZ-MP002 3 5.25", "MZ-MP002 MP001 2 3.15", "MZ-MP002 MP002 3 2.1"},
+                         dt.Rows.Cast(Of DataRow).Select(Function(f) CStr(f(0)).Trim & " " & CStr(f(1)).Trim & " " & CDec(f(2)) & " " & CDec(f(3)).ToString("0.##", Globalization.CultureInfo.InvariantCulture)).ToArray)
+        Finally
+            BorraOrdenMezcla()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraOrdenMezcla()
+        Sql("DELETE FROM planea_produccion WHERE orden = 9405")
+        Sql("DELETE FROM seguimiento WHERE cfolio = 9405")
+        Sql("UPDATE admProductos SET CFECCOSEX1 = NULL WHERE CIDPRODUCTO = 2")
+        Sql("DELETE FROM procesos WHERE clave = 'SMZ'")
+        Sql("DELETE FROM cat_sustitutos WHERE cidprodu01 = 1 AND cidprodu02 = 2 AND cidprodu03 = 3")
+        Sql("DELETE FROM estruc_producto WHERE codigo = 'MZ-MP002' OR padre = 'MZ-MP002'")
+    End Sub
+
     ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y una materia prima que
     ' tiene sustituto en cat_sustitutos; su clave lleva el tipo de documento de la orden (OP).
     Private Shared Sub SiembraOrdenSustitucion(orden As Integer)

@@ -166,7 +166,7 @@ Public Class AlmacenTests
         End Try
     End Sub
 
-    ' Trabajo: FrmAmp03 Sustituir. La mezcla MP001 de la orden tiene por sustituta MP002 (cat_sustitutos,
+    ' Trabajo: FrmAmp03 Sustituir. La mezcla MZ9405 de la orden tiene por sustituta MP002 (cat_sustitutos,
     ' factor 1) con su estructura óptima de dos materias primas: al sustituir, la mezcla vieja y su hijo
     ' salen de planea_produccion y entran la mezcla nueva (cantidad 5 + merma 5 %) y sus hijos.
     <Fact>
@@ -175,15 +175,15 @@ Public Class AlmacenTests
         Dim avisos As New List(Of String)
         Try
             BorraOrdenMezcla()
-            For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 4}, New Object() {"MP001", "MP002", 3, 3}}
+            For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9405", 9405, 4}, New Object() {"MZ9405", "MP002", 3, 3}}
                 Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
                     "VALUES (9405, 'OP01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026-12-01', '2026-12-02')", renglon(0), renglon(1), renglon(2), renglon(3))
             Next
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9405, 21, 'OP', '')")
-            ' La fecha de la mezcla (CFECCOSEX1 de admProductos) que el anfitrión siempre llena.
-            Sql("UPDATE admProductos SET CFECCOSEX1 = '20261231' WHERE CIDPRODUCTO = 2")
+            ' La mezcla con su fecha (CFECCOSEX1), que el anfitrión siempre llena.
+            Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CFECCOSEX1) VALUES (9405, 'MZ9405', 'MEZCLA UNO', '20261231')")
             Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('SMZ', 'SUSTITUCION DE MEZCLA', 0.05)")
-            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 2, 3, 1)")
+            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 9405, 3, 1)")
             For Each renglon In {New Object() {"0", "MZ-MP002", 3, 1, 1}, New Object() {"MZ-MP002", "MP001", 2, 3, 0.6}, New Object() {"MZ-MP002", "MP002", 3, 3, 0.4}}
                 Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) " &
                     "VALUES (@p0, @p1, @p1, @p2, 0, @p1, 0, 0, @p3, '1', @p4, 'SMZ', 1, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
@@ -212,9 +212,9 @@ Public Class AlmacenTests
     Private Shared Sub BorraOrdenMezcla()
         Sql("DELETE FROM planea_produccion WHERE orden = 9405")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9405")
-        Sql("UPDATE admProductos SET CFECCOSEX1 = NULL WHERE CIDPRODUCTO = 2")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9405")
         Sql("DELETE FROM procesos WHERE clave = 'SMZ'")
-        Sql("DELETE FROM cat_sustitutos WHERE cidprodu01 = 1 AND cidprodu02 = 2 AND cidprodu03 = 3")
+        Sql("DELETE FROM cat_sustitutos WHERE cidprodu02 = 9405")
         Sql("DELETE FROM estruc_producto WHERE codigo = 'MZ-MP002' OR padre = 'MZ-MP002'")
     End Sub
 

@@ -410,7 +410,7 @@ Public Class AlmacenTests
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
                 End Using
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
-                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
+                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY M.CIDMOVIMIENTO", ultimo)
                 Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
                 Assert.Equal("2|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
@@ -469,7 +469,7 @@ Public Class AlmacenTests
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
                 End Sub)
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
-                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0", ultimo)
+                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY M.CIDMOVIMIENTO", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
                 Assert.Equal("1|" & producto & "|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 ' actualizaPlaneacion resta lo devuelto de la salida de cada materia prima.

@@ -237,17 +237,22 @@ Public Class CostosTests
 
     ' Simulador (FrmCos01): el código tecleado trae su nombre al salir de la caja; uno inexistente
     ' y Calcular sin código avisan en la línea de mensajes.
+    ' Simulador: Nuevo y el código tecleado; al pasar a Cantidad la forma busca el producto, como con el usuario.
+    Private Shared Sub NuevoConProducto(frm As FrmCos01, codigo As String)
+        frm.Show()
+        frm.tsbNuevo.PerformClick()
+        frm.txtCodigoP.Text = codigo
+        frm.txtCodigoP.Focus()
+        frm.txtCantidad.Focus()
+    End Sub
+
     <Fact>
     Public Sub SimuladorBuscaElCodigoYExigeProducto()
         AbreEmpresaDemo()
         SiembraProducto(9740, "PT9740", "PRODUCTO SIMULADOR")
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
-            frm.Show()
-            frm.tsbNuevo.PerformClick()
-            frm.txtCodigoP.Text = "PT9740"
-            frm.txtCodigoP.Focus()
-            frm.txtCantidad.Focus()
+            NuevoConProducto(frm, "PT9740")
             Assert.Equal("PRODUCTO SIMULADOR", frm.txtNombreP.Text)
             Assert.Equal(9740, frm.idProd)
             frm.txtCodigoP.Text = "NOEXISTE"
@@ -298,11 +303,7 @@ Public Class CostosTests
         SiembraEstructura()
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
-            frm.Show()
-            frm.tsbNuevo.PerformClick()
-            frm.txtCodigoP.Text = "PT9744"
-            frm.txtCodigoP.Focus()
-            frm.txtCantidad.Focus()
+            NuevoConProducto(frm, "PT9744")
             For Each c As Char In "100"
                 Llama(frm, "txtCantidad_KeyPress", frm.txtCantidad, New KeyPressEventArgs(c))
                 frm.txtCantidad.AppendText(c)
@@ -335,11 +336,7 @@ Public Class CostosTests
         Dim avisos As New List(Of String)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
-            frm.Show()
-            frm.tsbNuevo.PerformClick()
-            frm.txtCodigoP.Text = "PT9744"
-            frm.txtCodigoP.Focus()
-            frm.txtCantidad.Focus()
+            NuevoConProducto(frm, "PT9744")
             frm.txtCantidad.Text = "100"
             frm.TsbCalcular.PerformClick()
             frm.tsbExporta.PerformClick()

@@ -11,8 +11,7 @@ Partial Public Class FrmCos12
 
             iCLSLlenaControl.Mensaje(LblInfo, PicMsg)
             bgwProgress.WorkerReportsProgress = True
-            ' The last entry of mes is never offered in the month list.
-            For i As Integer = 0 To mes.Length - 2
+            For i As Integer = 0 To mes.Length - 1
                 cmbMes.Items.Add(mes(i))
             Next
             nudAnio.Value = Now.Year
@@ -107,7 +106,6 @@ Partial Public Class FrmCos12
                 If iCLSdevuelveDts.DevuelveValor("idcostocla", "tblcostoclasif", "", "S").Trim = "NULL" Then
 
                     dgvMp.Rows.Clear()
-                    Me.Size = New Size(804, 654)
                     pnlMP.Location = New Point(9, 7)
                     tsMenu.Enabled = True
                     pnlMP.Visible = True
@@ -165,16 +163,13 @@ Partial Public Class FrmCos12
                             End If
                         End If
                     Next
-                    ' If nothing new is found, the capture panel stays hidden, the form shrinks
-                    ' and sTipo is left unchanged.
+                    ' If nothing new is found, the capture panel stays hidden and sTipo is left
+                    ' unchanged.
                     If dgvMp.RowCount > 0 Then
-                        Me.Size = New Size(804, 654)
                         pnlMP.Location = New Point(9, 7)
                         tsMenu.Enabled = True
                         pnlMP.Visible = True
                         sTipo = "existente"
-                    Else
-                        Me.Size = New Size(817, 371)
                     End If
                 End If
                 ' Index Now.Month - 1 maps January to mes(0).
@@ -193,7 +188,7 @@ Partial Public Class FrmCos12
     ''' </summary>
     Private Sub tsbCerrar_Click(sender As System.Object, e As System.EventArgs) Handles tsbGenerar.Click
         imposiblecerrar()
-        pnlDistri.Location = New Point(48, 146)
+        pnlDistri.Location = grb01.Location
         pnlDistri.Visible = True
         tsMenu.Enabled = False
         dgvProrrateo.Rows.Clear()

@@ -67,11 +67,11 @@ Partial Public Class FrmCos12
                         ' Both queries return the same column order, since later code reads them
                         ' by position: 4 product id, 5 factor, 6 service id. Doubled quotes keep
                         ' the classification text inside its SQL literal.
-                        tblFactClasif = iCLSdevuelveDts.DevuelveDTS("CV.CVALORCLASIFICACION," &
+                        tblFactClasif = iCLSdevuelveDts.DevuelveDTS("CV.CCODIGOVALORCLASIFICACION," &
                                                                     " CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,0 ident,CC.idproducto,factor,idservicio",
                                                                     "tblfactorServ FS inner join tblcostoclasif CC on FS.idprodu01=CC.idproducto inner join admClasificacionesValores CV on CC.idvalorcla=CV.CIDVALORCLASIFICACION" &
                                                                     " inner join admProductos M05 on M05.CIDPRODUCTO=CC.idproducto",
-                                                                    "where CVALORCLASIFICACION='" & chkLisClasif.Items(iCont).ToString.Replace("'", "''") & "'and FS.idservicio in(" & strServicios & ") order by idservicio", 0).Tables(0)
+                                                                    "where CCODIGOVALORCLASIFICACION='" & chkLisClasif.Items(iCont).ToString.Replace("'", "''") & "'and FS.idservicio in(" & strServicios & ") order by idservicio", 0).Tables(0)
                     End If
 
                     ' The grid holds one classification at a time, and each one is saved
@@ -167,9 +167,7 @@ Partial Public Class FrmCos12
                                         ' price of 500 give 0.4 and 0.6, or 200 and 300.
                                         dgvProrrateo.Item(8, iFactServ).Value = FormatNumber(CDbl(dgvProrrateo.Item(6, iFactServ).Value / dFactorTotal), iDecimalesUnidades)
                                         dgvProrrateo.Item(9, iFactServ).Value = FormatNumber(CDbl(dgvProrrateo.Item(8, iFactServ).Value * dWorkPrice), iDecimalesUnidades)
-                                        ' Column 6 holds the raw factor from tblfactorServ; this
-                                        ' running sum is what the check below compares with 1.
-                                        dFactorRelativeOnToTotal += CDbl(dgvProrrateo.Item(6, iFactServ).Value)
+                                        dFactorRelativeOnToTotal += CDbl(dgvProrrateo.Item(8, iFactServ).Value)
                                         dFactorServ += CDbl(dgvProrrateo.Item(9, iFactServ).Value)
                                     Next
                                     'Ajuste de factor total

@@ -33,9 +33,9 @@ Partial Public Class FrmCos12
                 ' the loop, so each insert uses the last value set by an earlier row.
                 If dgvProrrateo(2, i).Value Is Nothing Then
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        sIdServic = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & TextoSql(dgvProrrateo(2, i).Value) & "'", "I").Trim
+                        sIdServic = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & TextoSql(dgvProrrateo(0, i).Value) & "'", "I").Trim
                     Else
-                        sIdServic = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & TextoSql(dgvProrrateo(2, i).Value) & "'", "I").Trim
+                        sIdServic = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & TextoSql(dgvProrrateo(0, i).Value) & "'", "I").Trim
                     End If
                 Else
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -48,7 +48,7 @@ Partial Public Class FrmCos12
                     Dim ndistr As String = CDbl(dgvProrrateo(8, i).Value / CDbl(dgvProrrateo(7, i).Value)) + CDbl(dgvProrrateo(9, i).Value)
                     iClsManttoTablas.operacion("INSERT INTO tblDistribucion(folio,fecha,Ordenpro,idprodu01,idservic,cantidad,costouni,costoord,factor,resultad,composic,distribu,costonue) values" _
                        & "(0," & OdbConnection.sFecha & ",'" & TextoSql(dgvProrrateo(0, i).Value) & "'," & sIdprod & "," & sIdServic & "," & CDbl(dgvProrrateo(6, i).Value) & "," & CDbl(dgvProrrateo(4, i).Value) & "," & CDbl(dgvProrrateo(3, i).Value) & "," _
-                       & CDbl(dgvProrrateo(7, i).Value) & "," & CDbl(dgvProrrateo(8, i).Value) & "," & CDbl(dgvProrrateo(9, i).Value) & "," & CDbl(dgvProrrateo(5, i).Value) & "," & CDbl(FormatNumber(ndistr, OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.True)) & ")")
+                       & CDbl(dgvProrrateo(7, i).Value) & "," & CDbl(dgvProrrateo(8, i).Value) & "," & CDbl(dgvProrrateo(9, i).Value) & "," & CDbl(dgvProrrateo(5, i).Value) & "," & CDbl(FormatNumber(ndistr, OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.True)) & ")")
                 End If
             Next
         Else
@@ -56,9 +56,9 @@ Partial Public Class FrmCos12
         End If
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
-        ' The menu stays disabled while the distribution panel is open.
-        pnlDistri.Visible = True
-        tsMenu.Enabled = False
+        ' Closes the distribution panel and gives the menu back.
+        pnlDistri.Visible = False
+        tsMenu.Enabled = True
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click

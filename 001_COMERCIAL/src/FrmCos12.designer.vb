@@ -693,7 +693,7 @@ Partial Class FrmCos12
         '
         'dgvProrrateo
         '
-        Me.dgvProrrateo.AllowUserToAddRows = True
+        Me.dgvProrrateo.AllowUserToAddRows = False
         Me.dgvProrrateo.AllowUserToDeleteRows = False
         Me.dgvProrrateo.AllowUserToResizeColumns = True
         Me.dgvProrrateo.AllowUserToResizeRows = False
@@ -731,7 +731,6 @@ Partial Class FrmCos12
         Me.dgvProrrateo.RowHeadersWidth = 41
         Me.dgvProrrateo.Size = New System.Drawing.Size(570, 530)
         Me.dgvProrrateo.TabIndex = 3
-        Me.dgvProrrateo.Visible = False
         '
         'cMP01
         '

@@ -679,6 +679,96 @@ Public Class CostosTests
         BorraCostoClasif()
     End Sub
 
+    ' Trabajo (FrmCos12, Dist. de Gastos): con la clasificación CL9751 marcada, Aceptar reparte los
+    ' 500 del servicio SV9755 por factores 2 y 3 (0.4 y 0.6: 200 y 300) y los 100 del SV9756 por
+    ' factores 1 y 1 (50 y 50); cada renglón queda en tblDistribucion con su servicio. Cancelar
+    ' cierra el panel y devuelve el menú.
+    <Fact>
+    Public Sub DistribucionDeGastosRepartePorFactorYGuarda()
+        AbreEmpresaDemo()
+        BorraDistribucionPorFactor()
+        SiembraProducto(9753, "PT9753", "TERMINADO 9753")
+        SiembraProducto(9754, "MP9754", "MATERIA 9754")
+        SiembraProducto(9755, "SV9755", "SERVICIO 9755")
+        SiembraProducto(9756, "SV9756", "SERVICIO 9756")
+        SiembraProducto(9757, "PT9757", "TERMINADO 9757")
+        SiembraProducto(9758, "MP9758", "MATERIA 9758")
+        Sql("INSERT INTO admClasificacionesValores (CIDVALORCLASIFICACION, CIDCLASIFICACION, CCODIGOVALORCLASIFICACION, CVALORCLASIFICACION) VALUES (9751, 28, 'CL9751', 'CLASIF 9751')")
+        Sql("UPDATE tblconfiguraciontk SET valor=3, descrip='nivel' WHERE ident=71 AND ctipodoc=102")
+        Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='MP-9751-2_' WHERE ident=72 AND ctipodoc=102")
+        Sql("INSERT INTO tblcostoclasif (idproducto, idvalorcla, anioperiod, costoper3) VALUES (9753, 9751, 2030, 0), (9757, 9751, 2030, 0), (9754, 0, 2030, 5), (9758, 0, 2030, 5)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'PT9753', 9753), ('PT9753', 'MP9754', 9754), ('0', 'PT9757', 9757), ('PT9757', 'MP9758', 9758)")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, ent_prod, salida_act) VALUES " &
+            "(9753, '', 'OP', '', '0', 'PT9753', 9753, 10, 0), (9753, '', 'OP', '', 'PT9753', 'MP9754', 9754, 0, 20), (9757, '', 'OP', '', '0', 'PT9757', 9757, 5, 0), (9757, '', 'OP', '', 'PT9757', 'MP9758', 9758, 0, 10)")
+        Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9753, '', '10/03/2030', 'OP'), ('OP', 9757, '', '12/03/2030', 'OP')")
+        Sql("INSERT INTO tblfactorServ (idservicio, idprodu01, factor) VALUES (9755, 9753, 2), (9755, 9757, 3), (9756, 9753, 1), (9756, 9757, 1)")
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12
+                            frm.Show()
+                            frm.nudAnio.Value = 2030
+                            frm.cmbMes.SelectedIndex = 2
+                            frm.tsbGenerar.PerformClick()
+                            For Each fila As DataGridViewRow In frm.dgvServicios.Rows
+                                Dim sCodigo As String = CStr(fila.Cells(0).Value)
+                                fila.Cells(4).Value = If(sCodigo = "SV9755" OrElse sCodigo = "SV9756", "1", "0")
+                                fila.Cells(5).Value = If(sCodigo = "SV9755", "500", "100")
+                            Next
+                            frm.ToolStripButton4.PerformClick()
+                            frm.chkLisClasif.SetItemChecked(frm.chkLisClasif.Items.IndexOf("CL9751"), True)
+                            frm.ToolStripButton4.PerformClick()
+                            frm.ToolStripButton2.PerformClick()
+                            frm.ToolStripButton3.PerformClick()
+                            Assert.False(frm.pnlDistri.Visible)
+                            Assert.True(frm.tsMenu.Enabled)
+                        End Using
+                    End Sub)
+        Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos)
+        Dim dt As DataTable = Sql("SELECT idprodu01, idservic, resultad, composic FROM tblDistribucion WHERE Ordenpro = 'CL9751' AND folio = 0 ORDER BY idservic, idprodu01")
+        Assert.Equal({"9753 9755 0.4 200", "9757 9755 0.6 300", "9753 9756 0.5 50", "9757 9756 0.5 50"},
+                     dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture)))).ToArray())
+        BorraDistribucionPorFactor()
+    End Sub
+
+    ' Trabajo (FrmCos12, Consultar): la distribución guardada (folio 0) de diciembre de 2031 se lista
+    ' en el grid; un mes sin distribución lo dice en la línea de mensajes.
+    <Fact>
+    Public Sub ConsultarListaLaDistribucionGuardadaDelMes()
+        AbreEmpresaDemo()
+        BorraDistribucionPorFactor()
+        Sql("INSERT INTO tblDistribucion (folio, fecha, Ordenpro, idprodu01, idservic, cantidad, costouni, costoord, factor, resultad, composic, distribu, costonue) VALUES " &
+            "(0, @p0, 'CL9751', 9753, 9755, 2, 10, 10, 20, 0.4, 200, 10, 20), (0, @p1, 'CL9751', 9757, 9755, 3, 5, 10, 15, 0.6, 300, 10, 60)", New Date(2031, 12, 31), New Date(2031, 12, 31))
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12
+                            frm.Show()
+                            frm.nudAnio.Value = 2031
+                            frm.cmbMes.SelectedIndex = 11
+                            frm.ToolStripButton5.PerformClick()
+                            Assert.Equal(2, frm.dgvProrrateo.Rows.Count)
+                            Assert.Equal("CL9751", CStr(frm.dgvProrrateo.Item(0, 0).Value))
+                            Assert.Equal(300D, CDec(frm.dgvProrrateo.Item(9, 1).Value))
+                            frm.cmbMes.SelectedIndex = 10
+                            frm.ToolStripButton5.PerformClick()
+                            Assert.Equal(0, frm.dgvProrrateo.Rows.Count)
+                            Assert.Equal("No hay distribución guardada para el mes", frm.LblInfo.Text)
+                        End Using
+                    End Sub)
+        BorraDistribucionPorFactor()
+    End Sub
+
+    Private Shared Sub BorraDistribucionPorFactor()
+        Sql("DELETE FROM tblDistribucion WHERE Ordenpro = 'CL9751'")
+        Sql("DELETE FROM tblfactorServ WHERE idservicio IN (9755, 9756)")
+        Sql("DELETE FROM transacciodocto WHERE concep = 'OP' AND folio IN (9753, 9757)")
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9753, 9757)")
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9753, 9754, 9757, 9758)")
+        Sql("DELETE FROM tblcostoclasif WHERE idproducto IN (9753, 9754, 9757, 9758)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO BETWEEN 9753 AND 9758")
+        BorraCostoClasif()
+    End Sub
+
     Private Shared Sub BorraCostoClasif()
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9750, 9751)")
         Sql("DELETE FROM tblcostoclasif WHERE idproducto = 9750")

@@ -102,9 +102,9 @@ Partial Public Class FrmCos01
             ' When costoProd1 is empty, otrosgastos stays Nothing and the production-cost cell
             ' gets no formula.
             If costoProd1 <> "" Then
-                ' Mid drops the first character of costoProd1 before it is joined to the
+                ' Mid drops the trailing "+" of costoProd1 before it is joined to the
                 ' direct-cost formula with "+".
-                otrosgastos = String.Concat(costoDirec, "+", Mid(costoProd1, 2, costoProd1.Length - 1))
+                otrosgastos = String.Concat(costoDirec, "+", Mid(costoProd1, 1, costoProd1.Length - 1))
             End If
             ' Cleared so the second llenaComodin call builds its own formula for the operating
             ' expense.

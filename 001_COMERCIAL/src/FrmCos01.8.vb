@@ -40,8 +40,7 @@ Partial Public Class FrmCos01
                     End If
                 Else
                     ' With colunid 2 the computed cell takes the grid's own value, and DBNull
-                    ' becomes "0". Otherwise it becomes a formula, such as "=C12*D12*1.5" for row
-                    ' 12 when grid column 3 holds 1.5.
+                    ' becomes "0". Otherwise it becomes a formula, such as "=C12*E12" for row 12.
                     If colunid = 2 Then
                         If dgvGrid.Item(columnmp, renglon).Value Is DBNull.Value = False Then
                             sCadena = dgvGrid.Item(columnmp, renglon).Value
@@ -49,12 +48,11 @@ Partial Public Class FrmCos01
                             sCadena = "0"
                         End If
                     Else
-                        ' The formula is written only when column iCol + 6 of the row is not
-                        ' empty.
-                        If dgvGrid.Item(iCol + 6, renglon).Value <> "" Then
+                        ' The formula, factor (C) by cost (E), is written only when the row's
+                        ' own amount is not empty.
+                        If dgvGrid.Item(columnmp, renglon).Value <> "" Then
                             sCadena = "=C" & renExcel _
-                                    & "*D" & renExcel _
-                                    & "*" & dgvGrid.Item(3, renglon).Value
+                                    & "*E" & renExcel
                         End If
                     End If
                     Hoja.Cells(renExcel, colExcel) = sCadena
@@ -86,8 +84,8 @@ Partial Public Class FrmCos01
         Hoja.Cells(renExcel, "C") = sCadena
         pintaCell(renExcel, 3, Hoja, RGB(+3.38901308E+07 / (&HFEFF), +1.91396889E+08 / (&HFEFF), +2.40220690E+08 / (&HFEFF)), RGB(+1.91905172E+08 / (&HFEFF), +4.39250862E+08 / (&HFEFF), +5.12003448E+08 / (&HFEFF)))
 
-        ' colunid 3 totals column F, and any other value totals column E.
-        If colunid = 3 Then
+        ' colunid 2 (the indirect blocks) totals column E, and any other value totals column F.
+        If colunid <> 2 Then
             sCadena = "=SUM(F" & inicioRen & ":F" & renExcel - 1 & ")"
             Hoja.Cells(renExcel, "F") = sCadena
             pintaCell(renExcel, 6, Hoja)

@@ -324,15 +324,16 @@ Public Class CostosTests
         BorraEstructura()
     End Sub
 
-    ' Trabajo (Simulador, Exportar): tras Calcular de un producto sin materia prima ni empaque,
-    ' Exportar escribe el libro con el producto y los encabezados de cada bloque bajo su título (el
-    ' de materia prima desde la columna A; antes pedía la columna 0 y terminaba en un aviso), y los
-    ' títulos de la pantalla quedan como estaban.
+    ' Trabajo (Simulador, Exportar): tras Calcular, Exportar escribe el libro con el producto, los
+    ' encabezados de cada bloque bajo su título y cada renglón de materia prima y empaque con su
+    ' importe (factor por costo); el costo directo y el de producción (con un centro de costo sin
+    ' gastos) dan los 410 de la pantalla.
     <Fact>
     Public Sub SimuladorExportaUnLibro()
         AbreEmpresaDemo()
         SiembraEstructura()
-        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9745, 9746)")
+        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
+        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) VALUES ('CC9744', 'CENTRO 9744', 0, 1, 0, 0)")
         Dim avisos As New List(Of String)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
@@ -342,6 +343,7 @@ Public Class CostosTests
             frm.tsbExporta.PerformClick()
             Assert.Equal({"Componentes del Producto", "Materia Prima y Servicios"}, {frm.lblComponentes.Text, frm.lblMatPri.Text})
         End Using
+        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
         BorraEstructura()
         Assert.Empty(avisos)
         Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f))
@@ -350,6 +352,11 @@ Public Class CostosTests
             Assert.Equal("PT9744 --> PRODUCTO COSTEADO", hoja.Cell("D1").GetString())
             Assert.Equal("Materia Prima y Servicios", hoja.Cell("A3").GetString())
             Assert.Equal({"Código", "Nombre", "Factor", "U. Medida", "Costo", "Importe M.P."}, Enumerable.Range(1, 6).Select(Function(c) hoja.Cell(5, c).GetString()).ToArray())
+            Assert.Equal("MP9745", hoja.Cell("A6").GetString())
+            Assert.Equal(210.0, hoja.Cell("F6").GetDouble())
+            Dim renglon = Function(texto As String) hoja.CellsUsed().First(Function(c) c.GetString() = texto).Address.RowNumber
+            Assert.Equal(410.0, hoja.Cell(renglon("Costo Directo"), 6).GetDouble())
+            Assert.Equal(410.0, hoja.Cell(renglon("Costo de Producción"), 6).GetDouble())
         End Using
     End Sub
 

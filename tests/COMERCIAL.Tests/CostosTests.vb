@@ -669,7 +669,8 @@ Public Class CostosTests
         Sql("DELETE FROM tblfactorServ WHERE idservicio = 9752")
         SiembraProducto(9752, "SV9752", "SERVICIO 9752")
         Sql("INSERT INTO tblfactorServ (idservicio, idprodu01, factor) VALUES (9752, 9750, 1)")
-        Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, ctipodoc) VALUES (71, 3, 'nivel', 102), (72, 99, 'MP-9751-2_', 102)")
+        Sql("UPDATE tblconfiguraciontk SET valor=3, descrip='nivel' WHERE ident=71 AND ctipodoc=102")
+        Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='MP-9751-2_' WHERE ident=72 AND ctipodoc=102")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
                         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12

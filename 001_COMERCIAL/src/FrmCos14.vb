@@ -63,13 +63,13 @@ Public Class FrmCos14
                         Exit Sub
                     End If
 
-                    ' Each new centre line (idAsig "0") is stored with its centre's share, the
-                    ' percentage of the parent row above it.
+                    ' Each new centre line (idAsig "0") is stored with its share of the expense:
+                    ' the parent row's percentage times its own, so the stored lines total 100.
                     Dim porcentaje As Double = 0
                     For i = 0 To DgvGastos.Rows.Count - 1
                         If DgvGastos.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue Then porcentaje = DgvGastos.Item(3, i).Value()
                         If DgvGastos.Item(5, i).Value() = "0" Then
-                            ClsFuncionesTK.ConsultaParametros("INSERT INTO tblAsignaGto (idcentro, idgasto, porcentaje) VALUES (@p0, @p1, @p2)", CInt(DgvGastos.Item(4, i).Value()), iIdGasto, porcentaje)
+                            ClsFuncionesTK.ConsultaParametros("INSERT INTO tblAsignaGto (idcentro, idgasto, porcentaje) VALUES (@p0, @p1, @p2)", CInt(DgvGastos.Item(4, i).Value()), iIdGasto, porcentaje * DgvGastos.Item(3, i).Value() / 100)
                         End If
                     Next
 

@@ -574,19 +574,20 @@ Public Class CostosTests
         Sql("DELETE FROM tblAsignaGto WHERE idgasto IN (SELECT idgtoext FROM tblgextras WHERE codgtoext IN ('G9760', 'G9761'))")
         Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep IN ('CC9760', 'CC9761')")
         Sql("DELETE FROM tblgextras WHERE codgtoext IN ('G9760', 'G9761')")
-        Sql("DELETE FROM procesos WHERE id_pross IN (9760, 9761)")
+        Sql("DELETE FROM procesos WHERE id_pross IN (9760, 9761, 9762)")
     End Sub
 
     ' Trabajo (FrmCos14): F3 del gasto G9761, F3 del centro CC9761 en el grid (renglón del centro y
-    ' de su proceso), porcentajes y Guardar. Con 60 % el reparto se rechaza; con 100 % queda un
-    ' renglón en tblAsignaGto y la pantalla lo vuelve a leer.
+    ' de sus dos procesos), porcentajes y Guardar. Con 60 % el reparto se rechaza; con 100 % y los
+    ' procesos a 70/30 quedan dos renglones en tblAsignaGto con esa parte del gasto, y la pantalla
+    ' los vuelve a leer con un total de 100.
     <Fact>
     Public Sub AsignacionDeGastoSeGuarda()
         AbreEmpresaDemo()
         BorraAsignacion()
-        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9761, 'C9761', 'PROCESO 9761')")
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9761, 'C9761', 'PROCESO 9761'), (9762, 'C9762', 'PROCESO 9762')")
         Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, tipogasto, tipo) VALUES ('G9761', 'RENTA 9761', 'GIF', 'F')")
-        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) VALUES ('CC9761', 'CENTRO 9761', 9761, 1, 0, 0)")
+        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) VALUES ('CC9761', 'CENTRO 9761', 9761, 1, 0, 0), ('CC9761', 'CENTRO 9761', 9762, 1, 0, 0)")
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos14
             frm.Show()
@@ -598,8 +599,8 @@ Public Class CostosTests
             Using b As Timer = EligeEnBusqueda("CC9761", avisos)
                 Llama(frm, "btnGrid_Click", frm.btnGrid, EventArgs.Empty)
             End Using
-            Assert.Equal("PROCESO 9761", Trim(CStr(grid.Item(0, 1).Value)).TrimStart("»"c, " "c))
-            For Each fila_valor In {({0, "60"}), ({1, "100"})}
+            Assert.Equal({"PROCESO 9761", "PROCESO 9762"}, {1, 2}.Select(Function(f) Trim(CStr(grid.Item(0, f).Value)).TrimStart("»"c, " "c)).OrderBy(Function(n) n).ToArray())
+            For Each fila_valor In {({0, "60"}), ({1, "70"}), ({2, "30"})}
                 grid.CurrentCell = grid.Item(3, CInt(fila_valor(0)))
                 grid.CurrentCell.Value = fila_valor(1)
                 Llama(frm, "DgvGastos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, CInt(fila_valor(0))))
@@ -611,11 +612,11 @@ Public Class CostosTests
             Llama(frm, "DgvGastos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
             frm.tstAnalizar.PerformClick()
             Assert.Equal("CC9761", grid.Item(0, 0).Value)
+            Assert.Equal(100.0, CDbl(frm.txtTotal.Text))
         End Using
         Assert.Equal({"La distribución del porcentaje de los centros de costos debe de ser 100%", "La transacción se realizo de forma correcta"}, avisos)
         Dim dt As DataTable = Sql("SELECT a.porcentaje FROM tblAsignaGto a INNER JOIN tblgextras g ON a.idgasto = g.idgtoext INNER JOIN tblConcepGastosPrinovio c ON a.idcentro = c.idconcepto WHERE g.codgtoext = 'G9761' AND c.codconcep = 'CC9761'")
-        Assert.Equal(1, dt.Rows.Count)
-        Assert.Equal(100D, CDec(dt.Rows(0)(0)))
+        Assert.Equal({30D, 70D}, dt.AsEnumerable().Select(Function(r) CDec(r(0))).OrderBy(Function(v) v).ToArray())
         BorraAsignacion()
     End Sub
 

@@ -264,7 +264,7 @@ Public Class FrmIng03
     End Sub
 
     Private Sub txtTiempo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTiempo.KeyPress
-        iclsLlenaControl.numeros(e, txtTiempo, 2, 4)
+        iclsLlenaControl.numeros(e, txtTiempo, 19, 4)
     End Sub
 
     Private Sub mskTxtCod_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles mskTxtCod.KeyPress

@@ -50,6 +50,7 @@ Public Class FrmIng04
 
     Private Sub ToolStripButton6_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton6.Click
         Try
+            dgvMaquinas.EndEdit()
             Dim contador As Integer = 0
             Dim grupo, proceso As String
             ' grupo goes into the INSERT unquoted, as a number; proceso and the center key are

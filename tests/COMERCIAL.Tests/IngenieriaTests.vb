@@ -121,6 +121,28 @@ Public Class IngenieriaTests
         Assert.Equal(0.05D, CDec(dt.Rows(0)("merma")))
     End Sub
 
+    ' Lo que el usuario ve: ningún control visible que esté delante (antes en Controls) tapa al dado,
+    ' y éste queda dentro de su contenedor.
+    Private Shared Sub AssertVisibles(ParamArray controles As Control())
+        For Each c As Control In controles
+            Dim delante As List(Of String) = c.Parent.Controls.Cast(Of Control).TakeWhile(Function(o) o IsNot c).
+                Where(Function(o) o.Visible AndAlso o.Bounds.IntersectsWith(c.Bounds)).Select(Function(o) o.Name).ToList()
+            Assert.True(delante.Count = 0 AndAlso c.Parent.ClientRectangle.Contains(c.Bounds), c.Name & " tapado por " & String.Join(", ", delante) & " o fuera de " & c.Parent.Name)
+        Next
+    End Sub
+
+    ' Como al teclear: cada tecla pasa por el KeyPress de la forma y entra sólo si éste no la rechaza.
+    Private Shared Sub Teclea(frm As Form, manejador As String, caja As TextBox, texto As String)
+        caja.Clear()
+        For Each c As Char In texto
+            Dim tecla As New KeyPressEventArgs(c)
+            Llama(frm, manejador, caja, tecla)
+            If Not tecla.Handled Then caja.AppendText(c)
+        Next
+    End Sub
+
+    ' Como el usuario: Ingeniería > Operaciones; Nuevo, sus datos, 1.25 horas por cambio tecleadas y
+    ' la última propiedad de la lista, Guardar.
     <Fact>
     Public Sub OperacionNuevaSeGuardaEnMoldesConSuProceso()
         AbreEmpresaDemo()
@@ -129,52 +151,68 @@ Public Class IngenieriaTests
         If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 30").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, '1', 'ACTIVO', 30)")
         If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 91").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, 'PROPIO', 'PROPIO', 91)")
         If Sql("SELECT clave FROM procesos").Rows.Count = 0 Then Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('INY', 'INYECCION', 3600, 0, 0, 0, 0, 0, 0, 1)")
-        Dim frm As New FrmIng03
-        Dim proceso As Object = Nothing
+        Dim proceso As Object = Nothing, propiedad As Object = Nothing
         Dim avisos As New List(Of String)
-        Using CierraAvisos(avisos)
-            Llama(frm, "FrmMoldes_Load", frm, EventArgs.Empty)
+        EnLaOpcion(Of FrmIng03)("M50002", avisos, Sub(frm)
+            AssertVisibles(frm.CmbPropiedad, frm.txtTiempo)
             Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
-            Escribe(frm, "txtClave", "OPT1")
-            Escribe(frm, "TxbNombre", "OPERACION PRUEBA")
-            Escribe(frm, "TxbCavidad", "4")
-            Escribe(frm, "mskTxtCod", "OPTOPT12345")
-            proceso = CType(Campo(frm, "CmbProceso"), ComboBox).SelectedValue
+            frm.txtClave.Text = "OPT1"
+            frm.TxbNombre.Text = "OPERACION PRUEBA"
+            frm.TxbCavidad.Text = "4"
+            frm.mskTxtCod.Text = "OPTOPT12345"
+            Teclea(frm, "txtTiempo_KeyPress", frm.txtTiempo, "1.25")
+            frm.CmbPropiedad.SelectedIndex = frm.CmbPropiedad.Items.Count - 1
+            proceso = frm.CmbProceso.SelectedValue
+            propiedad = frm.CmbPropiedad.SelectedValue
             Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
-        End Using
-        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-        frm.Hide()
-        Dim dt As DataTable = Sql("SELECT nombre, n_cav, codigo_m, proceso FROM moldes WHERE cve_molde = @p0", "OPT1")
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        End Sub)
+        Dim dt As DataTable = Sql("SELECT nombre, n_cav, codigo_m, proceso, tcambiom, propiedad FROM moldes WHERE cve_molde = @p0", "OPT1")
         Assert.Equal("OPERACION PRUEBA", dt.Rows(0)("nombre").ToString.Trim)
         Assert.Equal(4, CInt(dt.Rows(0)("n_cav")))
         Assert.Equal("OPT-OPT-123-45", dt.Rows(0)("codigo_m").ToString.Trim)
         Assert.Equal(proceso.ToString.Trim, dt.Rows(0)("proceso").ToString.Trim)
+        Assert.Equal(1.25D, CDec(dt.Rows(0)("tcambiom")))
+        Assert.Equal(CDec(propiedad), CDec(dt.Rows(0)("propiedad")))
     End Sub
 
+    ' Como el usuario: Ingeniería > Grupos; dos centros marcados con un clic en su casilla (la última
+    ' queda en edición cuando se pulsa Guardar) y Guardar los asigna al turno y proceso elegidos.
     <Fact>
     Public Sub GrupoAsignaLosCentrosMarcadosAlTurnoYProceso()
         AbreEmpresaDemo()
-        Sql("DELETE FROM maquinas WHERE clave = @p0", "MAQ-G1")
-        Sql("DELETE FROM grupos WHERE maquina = @p0", "MAQ-G1")
-        Sql("INSERT INTO maquinas (clave, nombre, consumo_kw, precio_kw, linea, estado) VALUES (@p0, 'PRENSA GRUPO', 0, 0, 0, 0)", "MAQ-G1")
+        Dim claves As String() = {"MAQ-G1", "MAQ-G2"}
+        For Each clave As String In claves
+            Sql("DELETE FROM maquinas WHERE clave = @p0", clave)
+            Sql("DELETE FROM grupos WHERE maquina = @p0", clave)
+            Sql("INSERT INTO maquinas (clave, nombre, consumo_kw, precio_kw, linea, estado) VALUES (@p0, 'PRENSA GRUPO', 0, 0, 0, 0)", clave)
+        Next
         If Sql("SELECT idturno FROM tblturnos").Rows.Count = 0 Then Sql("INSERT INTO tblturnos (Nombregrup) VALUES (@p0)", "TURNO PRUEBA")
+        If Sql("SELECT clave FROM procesos").Rows.Count = 0 Then Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('INY', 'INYECCION', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Dim avisos As New List(Of String)
-        Dim frm As New FrmIng04
-        Llama(frm, "FrmGrupos_Load", frm, EventArgs.Empty)
-        Llama(frm, "ToolStripButton4_Click", frm, EventArgs.Empty)
-        Dim maquinas As DataGridView = CType(Campo(frm, "dgvMaquinas"), DataGridView)
-        Dim fila As DataGridViewRow = maquinas.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("clave").Value.ToString.Trim = "MAQ-G1")
-        fila.Cells("seleccionar").Value = True
-        Dim turno As Object = CType(Campo(frm, "CmbGrupo"), ComboBox).SelectedValue
-        Dim proceso As Object = CType(Campo(frm, "CmbProceso"), ComboBox).SelectedValue
-        Using CierraAvisos(avisos)
+        Dim turno As Object = Nothing, proceso As Object = Nothing
+        EnLaOpcion(Of FrmIng04)("M50006", avisos, Sub(frm)
+            Dim maquinas As DataGridView = CType(Campo(frm, "dgvMaquinas"), DataGridView)
+            For Each clave As String In claves
+                Dim casilla As DataGridViewCell = maquinas.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("clave").Value.ToString.Trim = clave).Cells("seleccionar")
+                maquinas.CurrentCell = casilla
+                Llama(maquinas, "OnCellContentClick", New DataGridViewCellEventArgs(casilla.ColumnIndex, casilla.RowIndex))
+            Next
+            turno = CType(Campo(frm, "CmbGrupo"), ComboBox).SelectedValue
+            proceso = CType(Campo(frm, "CmbProceso"), ComboBox).SelectedValue
             Llama(frm, "ToolStripButton6_Click", frm, EventArgs.Empty)
-        End Using
-        frm.Hide()
-        Assert.Equal("1 registro(s) asignados", avisos(0))
-        Dim dt As DataTable = Sql("SELECT idturno, proceso FROM grupos WHERE maquina = @p0", "MAQ-G1")
-        Assert.Equal(CInt(turno), CInt(dt.Rows(0)("idturno")))
-        Assert.Equal(proceso.ToString.Trim, dt.Rows(0)("proceso").ToString.Trim)
+        End Sub)
+        Dim dt As DataTable = Sql("SELECT idturno, proceso FROM grupos WHERE maquina IN ('MAQ-G1', 'MAQ-G2')")
+        For Each clave As String In claves
+            Sql("DELETE FROM grupos WHERE maquina = @p0", clave)
+            Sql("DELETE FROM maquinas WHERE clave = @p0", clave)
+        Next
+        Assert.Equal("2 registro(s) asignados", avisos(0))
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.All(dt.Rows.Cast(Of DataRow), Sub(r)
+                                                 Assert.Equal(CInt(turno), CInt(r("idturno")))
+                                                 Assert.Equal(proceso.ToString.Trim, r("proceso").ToString.Trim)
+                                             End Sub)
     End Sub
 
     ' Producto del anfitrión (admProductos) con las claves 9600-9699 de estas pruebas.

@@ -521,8 +521,8 @@ Partial Class FrmIng05
         '
         Me.Panel13.BackColor = System.Drawing.SystemColors.Control
         Me.Panel13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel13.Controls.Add(Me.Panel1)
         Me.Panel13.Controls.Add(Me.txtPiezasFabricar)
+        Me.Panel13.Controls.Add(Me.Panel1)
         Me.Panel13.Controls.Add(Me.rdoTiempoUser)
         Me.Panel13.Controls.Add(Me.Label13)
         Me.Panel13.Controls.Add(Me.rdoCiclos)
@@ -543,10 +543,10 @@ Partial Class FrmIng05
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(399, 12)
+        Me.Panel1.Location = New System.Drawing.Point(690, 68)
         Me.Panel1.Margin = New System.Windows.Forms.Padding(5, 8, 5, 11)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(583, 36)
+        Me.Panel1.Size = New System.Drawing.Size(300, 36)
         Me.Panel1.TabIndex = 391
         '
         'txtPiezasFabricar
@@ -555,12 +555,11 @@ Partial Class FrmIng05
         Me.txtPiezasFabricar.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtPiezasFabricar.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtPiezasFabricar.Enabled = False
-        Me.txtPiezasFabricar.Location = New System.Drawing.Point(409, 15)
+        Me.txtPiezasFabricar.Location = New System.Drawing.Point(700, 71)
         Me.txtPiezasFabricar.Margin = New System.Windows.Forms.Padding(5, 6, 8, 5)
         Me.txtPiezasFabricar.Name = "txtPiezasFabricar"
-        Me.txtPiezasFabricar.Size = New System.Drawing.Size(568, 30)
+        Me.txtPiezasFabricar.Size = New System.Drawing.Size(285, 30)
         Me.txtPiezasFabricar.TabIndex = 5
-        Me.txtPiezasFabricar.TabStop = False
         Me.txtPiezasFabricar.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'rdoTiempoUser
@@ -668,7 +667,7 @@ Partial Class FrmIng05
         Me.txtPxH.Location = New System.Drawing.Point(582, 27)
         Me.txtPxH.Margin = New System.Windows.Forms.Padding(17, 8, 4, 5)
         Me.txtPxH.Name = "txtPxH"
-        Me.txtPxH.Size = New System.Drawing.Size(410, 30)
+        Me.txtPxH.Size = New System.Drawing.Size(380, 30)
         Me.txtPxH.TabIndex = 389
         Me.txtPxH.TabStop = False
         Me.txtPxH.Text = "0"

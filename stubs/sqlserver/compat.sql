@@ -4,7 +4,8 @@ CREATE EXTENSION IF NOT EXISTS citext;
 CREATE SCHEMA IF NOT EXISTS tsql;
 CREATE SCHEMA IF NOT EXISTS master;
 
-CREATE DOMAIN tsql.bit AS smallint CHECK (VALUE IN (0, 1));
+-- a nonzero number stored in a bit column becomes 1, as SQL Server converts it (tsql.rtrim_fila)
+CREATE DOMAIN tsql.bit AS smallint;
 
 -- + on strings is concatenation
 CREATE FUNCTION tsql.concatena(a text, b text) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT a || b';
@@ -77,7 +78,8 @@ CREATE FUNCTION tsql.cv_texto(t text, estilo integer) RETURNS text LANGUAGE sql 
 CREATE FUNCTION tsql.rtrim_fila() RETURNS trigger LANGUAGE plpgsql AS $$
 BEGIN
   NEW := jsonb_populate_record(NEW, (SELECT jsonb_object_agg(key, CASE WHEN jsonb_typeof(value) = 'string'
-           THEN to_jsonb(rtrim(value #>> '{}')) ELSE value END) FROM jsonb_each(to_jsonb(NEW))));
+           THEN to_jsonb(rtrim(value #>> '{}')) WHEN jsonb_typeof(value) = 'number' AND value::text NOT IN ('0', '1') AND key IN
+             (SELECT attname FROM pg_attribute WHERE attrelid = TG_RELID AND atttypid = 'tsql.bit'::regtype) THEN '1' ELSE value END) FROM jsonb_each(to_jsonb(NEW))));
   RETURN NEW;
 END $$;
 

@@ -246,6 +246,8 @@ Public Class IngenieriaTests
         Return t
     End Function
 
+    ' Como el usuario: Ingeniería > Ciclos de producción; un ciclo en segundos en el centro MAQ-9601
+    ' y uno en tiempo batch (horas y capacidad por lote) en MAQ-9602, del mismo producto y operación.
     <Fact>
     Public Sub CicloNuevoGuardaPiezasPorHoraDelProductoOperacionYCentro()
         AbreEmpresaDemo()
@@ -257,35 +259,51 @@ Public Class IngenieriaTests
         Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P96', 'PROCESO 96', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Sql("DELETE FROM estruc_producto WHERE idprodu01 = @p0", 9601)
         Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('0', 'PT9601', 'PRODUCTO CICLO', 9601, @p0, 'OPERACION CICLO', 1, '1', 1, 'P96')", molde)
-        Sql("DELETE FROM maquinas WHERE clave = @p0", "MAQ-9601")
-        Sql("INSERT INTO maquinas (clave, nombre, estado, consumo_kw, precio_kw, linea) VALUES ('MAQ-9601', 'PRENSA CICLO', 0, 0, 0, 0)")
-        Sql("DELETE FROM grupos WHERE maquina = @p0", "MAQ-9601")
-        Sql("INSERT INTO grupos (idturno, proceso, maquina) VALUES (1, 'P96', 'MAQ-9601')")
+        For Each centro As String In {"MAQ-9601", "MAQ-9602"}
+            Sql("DELETE FROM maquinas WHERE clave = @p0", centro)
+            Sql("INSERT INTO maquinas (clave, nombre, estado, consumo_kw, precio_kw, linea) VALUES (@p0, 'PRENSA CICLO', 0, 0, 0, 0)", centro)
+            Sql("DELETE FROM grupos WHERE maquina = @p0", centro)
+            Sql("INSERT INTO grupos (idturno, proceso, maquina) VALUES (1, 'P96', @p0)", centro)
+        Next
         Sql("DELETE FROM moldes_maquina WHERE idprodu01 = @p0", 9601)
-        Dim frm As New FrmIng05
         Dim avisos As New List(Of String)
-        Using CierraAvisos(avisos)
-            Llama(frm, "FRMING05_Load", frm, EventArgs.Empty)
-            Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
-            Escribe(frm, "txtCProducto", "PT9601")
-            Llama(frm, "txtCProducto_LostFocus", frm, EventArgs.Empty)
-            Escribe(frm, "txtCMolde", "OP9601")
-            Llama(frm, "txtCMolde_LostFocus", frm, EventArgs.Empty)
-            Escribe(frm, "txtCMaquina", "MAQ-9601")
-            Llama(frm, "txtCMaquina_LostFocus", frm, EventArgs.Empty)
-            Escribe(frm, "txtCiclo", "120")
-            Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
-        End Using
-        frm.Hide()
-        Dim mensaje As String = CType(Campo(frm, "lblMensajes"), Label).Text
-        Dim dt As DataTable = Sql("SELECT cve_molde, cve_maq, nivel_maq, ciclo, p_hora FROM moldes_maquina WHERE idprodu01 = @p0", 9601)
+        Dim mensajes As New List(Of String)
+        EnLaOpcion(Of FrmIng05)("M50008", avisos, Sub(frm)
+            AssertVisibles(frm.txtPxH, frm.txtPiezasFabricar)
+            For Each centro As String In {"MAQ-9601", "MAQ-9602"}
+                Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                frm.txtCProducto.Text = "PT9601"
+                Llama(frm, "txtCProducto_LostFocus", frm, EventArgs.Empty)
+                frm.txtCMolde.Text = "OP9601"
+                Llama(frm, "txtCMolde_LostFocus", frm, EventArgs.Empty)
+                frm.txtCMaquina.Text = centro
+                Llama(frm, "txtCMaquina_LostFocus", frm, EventArgs.Empty)
+                If centro = "MAQ-9601" Then
+                    frm.txtCiclo.Text = "120"
+                Else
+                    ' Tiempo batch: 2.5 horas para un lote de 60 piezas.
+                    frm.rdoTiempoFijo.Checked = True
+                    frm.txtCiclo.Text = "2.5"
+                    frm.txtPiezasFabricar.Text = "60"
+                End If
+                Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                mensajes.Add(frm.lblMensajes.Text)
+            Next
+        End Sub)
+        Dim dt As DataTable = Sql("SELECT cve_molde, cve_maq, nivel_maq, ciclo, p_hora, activa, lote FROM moldes_maquina WHERE idprodu01 = @p0 ORDER BY cve_maq", 9601)
         Sql("DELETE FROM moldes_maquina WHERE idprodu01 = @p0", 9601)
-        Assert.True(avisos.Count = 0 AndAlso dt.Rows.Count = 1, mensaje & " | " & String.Join(" | ", avisos))
+        Sql("DELETE FROM grupos WHERE maquina = @p0", "MAQ-9602")
+        Sql("DELETE FROM maquinas WHERE clave = @p0", "MAQ-9602")
+        Assert.True(dt.Rows.Count = 2, String.Join(" | ", mensajes) & " | " & String.Join(" | ", avisos))
         ' 3600 s de eficiencia / 120 s de ciclo * 2 cavidades = 60 piezas por hora; única máquina: nivel 1.
         Assert.Equal(molde, CInt(dt.Rows(0)("cve_molde")))
         Assert.Equal(60D, CDec(dt.Rows(0)("p_hora")))
         Assert.Equal(120D, CDec(dt.Rows(0)("ciclo")))
         Assert.Equal(1, CInt(dt.Rows(0)("nivel_maq")))
+        ' Batch: 3600 * 60 piezas / (2.5 h * 3600) = 24 por hora, con su lote; el modo 2 queda como bit 1.
+        Assert.Equal(24D, CDec(dt.Rows(1)("p_hora")))
+        Assert.Equal(60D, CDec(dt.Rows(1)("lote")))
+        Assert.True(CBool(dt.Rows(1)("activa")))
         BorraSiembra()
     End Sub
 

@@ -387,6 +387,8 @@ Public Class IngenieriaTests
     End Sub
 
 
+    ' Como el usuario: Ingeniería > Materia prima por estructura; la materia en cada lista, y una clave
+    ' que no existe.
     <Fact>
     Public Sub MateriaPrimaMuestraLaEstructuraYLaOrdenQueLaUsan()
         AbreEmpresaDemo()
@@ -398,27 +400,28 @@ Public Class IngenieriaTests
         Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9640)
         Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, maquina, molde, cancel_vir) VALUES ('0', 'O9640', 9640, 1, 9640, 'A', 'MAQ-9640', 'OP', 0)")
         Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, maquina, molde, cancel_vir) VALUES ('O9640', 'MP9641', 9641, 1, 9640, 'A', '', '', 0)")
-        Dim frm As New FrmIng15
         Dim avisos As New List(Of String)
-        Dim estructuras As ComboBox = CType(Campo(frm, "cmbEstructura"), ComboBox)
-        Dim produccion As ComboBox = CType(Campo(frm, "cmbProduccion"), ComboBox)
-        Dim rejilla As DataGridView = CType(Campo(frm, "dgvProdPadres"), DataGridView)
         Dim padres As New List(Of String)
-        Using CierraAvisos(avisos)
-            frm.Show()
-            Espera(Function() produccion.DataSource IsNot Nothing OrElse avisos.Count > 0)
-            estructuras.SelectedValue = 9641D
+        Dim mensaje As String = Nothing
+        EnLaOpcion(Of FrmIng15)("M50011", avisos, Sub(frm)
+            Espera(Function() frm.cmbProduccion.DataSource IsNot Nothing OrElse avisos.Count > 0)
+            frm.cmbEstructura.SelectedValue = 9641D
             Llama(frm, "cmbEstructura_SelectionChangeCommitted", frm, EventArgs.Empty)
-            padres.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("codigo").Value).Trim))
-            produccion.SelectedValue = 9641D
+            padres.AddRange(frm.dgvProdPadres.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("codigo").Value).Trim))
+            frm.cmbProduccion.SelectedValue = 9641D
             Llama(frm, "cmbProduccion_SelectionChangeCommitted", frm, EventArgs.Empty)
-            padres.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("orden_prod").Value).Trim))
-        End Using
-        frm.Hide()
+            padres.AddRange(frm.dgvProdPadres.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("orden_prod").Value).Trim))
+            frm.cmbEstructura.Text = "MP9699"
+            Llama(frm, "cmbEstructura_KeyUp", frm.cmbEstructura, New KeyEventArgs(Keys.Enter))
+            mensaje = frm.lblMensajes.Text
+            ' El primer renglón del resultado y el mensaje quedan a la vista.
+            AssertVisibles(frm.dgvProdPadres, frm.pnlMsg)
+        End Sub)
         Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9640)
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         ' La materia 9641 la usa la estructura de PT9640 y la orden 9640A.
         Assert.Equal({"PT9640", "9640A"}, padres.ToArray)
+        Assert.Equal("Registro no encontrado", mensaje)
         BorraSiembra()
     End Sub
 

@@ -101,7 +101,7 @@ Partial Class FrmIng18
         Me.lblMensajes.BackColor = System.Drawing.Color.Transparent
         Me.lblMensajes.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMensajes.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.lblMensajes.Location = New System.Drawing.Point(435, 5)
+        Me.lblMensajes.Location = New System.Drawing.Point(466, 5)
         Me.lblMensajes.Name = "lblMensajes"
         Me.lblMensajes.Size = New System.Drawing.Size(19, 19)
         Me.lblMensajes.TabIndex = 0
@@ -351,9 +351,9 @@ Partial Class FrmIng18
         'Panel5
         '
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel5.Location = New System.Drawing.Point(57, 11)
+        Me.Panel5.Location = New System.Drawing.Point(156, 30)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(366, 18)
+        Me.Panel5.Size = New System.Drawing.Size(270, 17)
         Me.Panel5.TabIndex = 7
         '
         'txtNombreProductos
@@ -363,13 +363,13 @@ Partial Class FrmIng18
         Me.txtNombreProductos.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtNombreProductos.Location = New System.Drawing.Point(160, 31)
         Me.txtNombreProductos.Name = "txtNombreProductos"
-        Me.txtNombreProductos.Size = New System.Drawing.Size(357, 14)
+        Me.txtNombreProductos.Size = New System.Drawing.Size(262, 14)
         Me.txtNombreProductos.TabIndex = 6
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(109, 16)
+        Me.Label2.Location = New System.Drawing.Point(109, 33)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(46, 13)
         Me.Label2.TabIndex = 4
@@ -401,7 +401,7 @@ Partial Class FrmIng18
         'Panel6
         '
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(10, 10)
+        Me.Panel6.Location = New System.Drawing.Point(57, 11)
         Me.Panel6.Name = "Panel6"
         Me.Panel6.Size = New System.Drawing.Size(108, 18)
         Me.Panel6.TabIndex = 0
@@ -411,7 +411,7 @@ Partial Class FrmIng18
         Me.txtBusquedaProductos.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtBusquedaProductos.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtBusquedaProductos.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtBusquedaProductos.Location = New System.Drawing.Point(14, 14)
+        Me.txtBusquedaProductos.Location = New System.Drawing.Point(62, 15)
         Me.txtBusquedaProductos.Name = "txtBusquedaProductos"
         Me.txtBusquedaProductos.Size = New System.Drawing.Size(103, 14)
         Me.txtBusquedaProductos.TabIndex = 5
@@ -464,8 +464,8 @@ Partial Class FrmIng18
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel4)
         Me.Controls.Add(Me.dgvMoldeProductos)
-        Me.Controls.Add(Me.pnlMsg)
         Me.Controls.Add(Me.tstMenu)
+        Me.Controls.Add(Me.pnlMsg)
         Me.Name = "FrmIng18"
         Me.Text = "FrmMoldeProducto"
         Me.pnlMsg.ResumeLayout(False)

@@ -456,6 +456,8 @@ Public Class IngenieriaTests
         BorraSiembra()
     End Sub
 
+    ' Como el usuario: Ingeniería > Relación de productos con la operación integradora; la operación y
+    ' sus productos tecleados (uno que no existe), Agregar cada uno y Guardar.
     <Fact>
     Public Sub OperacionIntegradoraGuardaLosProductosAgregados()
         AbreEmpresaDemo()
@@ -465,25 +467,29 @@ Public Class IngenieriaTests
         Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, codigo_m, estado, proceso, integrador) VALUES ('OI9644', 'INTEGRADORA', 1, 'OI9644', 1, 'P96', 1)")
         Dim molde As Integer = CInt(Sql("SELECT id_molde FROM moldes WHERE codigo_m = @p0", "OI9644").Rows(0)(0))
         Sql("DELETE FROM moldeintegrador WHERE id_molde = @p0", molde)
-        Dim frm As New FrmIng18
         Dim avisos As New List(Of String)
-        Using CierraAvisos(avisos)
-            frm.Show()
-            Escribe(frm, "txtBusquedaMolde", "OI9644")
+        Dim mensaje As String = Nothing
+        EnLaOpcion(Of FrmIng18)("M50014", avisos, Sub(frm)
+            frm.txtBusquedaMolde.Text = "OI9644"
             Llama(frm, "txtBusquedaMolde_LostFocus", frm, EventArgs.Empty)
+            frm.txtBusquedaProductos.Text = "PT9699"
+            Llama(frm, "txtBusquedaProductos_LostFocus", frm, EventArgs.Empty)
+            mensaje = frm.lblMensajes.Text
+            ' La clave del producto se teclea y el mensaje se lee: nada los tapa.
+            AssertVisibles(frm.txtBusquedaProductos, frm.pnlMsg)
             For Each codigo As String In {"PT9644", "PT9645"}
-                Escribe(frm, "txtBusquedaProductos", codigo)
+                frm.txtBusquedaProductos.Text = codigo
                 Llama(frm, "txtBusquedaProductos_LostFocus", frm, EventArgs.Empty)
                 Llama(frm, "tsbAgregar_Click", frm, EventArgs.Empty)
             Next
             Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
-        End Using
-        frm.Hide()
+        End Sub)
         Dim dt As DataTable = Sql("SELECT idprodu01 FROM moldeintegrador WHERE id_molde = @p0 ORDER BY idprodu01", molde)
         Dim integrador As Object = Sql("SELECT integrador FROM moldes WHERE id_molde = @p0", molde).Rows(0)(0)
         Sql("DELETE FROM moldeintegrador WHERE id_molde = @p0", molde)
         Sql("DELETE FROM moldes WHERE id_molde = @p0", molde)
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Assert.Equal("Registro no encontrado", mensaje)
         Assert.Equal({9644, 9645}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)
         ' Con menos de cuatro productos la operación no queda marcada como integradora.
         Assert.Equal(0, CInt(integrador))

@@ -374,7 +374,7 @@ Partial Class FrmIng21
         '
         Me.TxtMarbeteInicio.BackColor = System.Drawing.SystemColors.Control
         Me.TxtMarbeteInicio.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TxtMarbeteInicio.Location = New System.Drawing.Point(132, 89)
+        Me.TxtMarbeteInicio.Location = New System.Drawing.Point(116, 129)
         Me.TxtMarbeteInicio.Name = "TxtMarbeteInicio"
         Me.TxtMarbeteInicio.Size = New System.Drawing.Size(102, 13)
         Me.TxtMarbeteInicio.TabIndex = 36
@@ -382,7 +382,7 @@ Partial Class FrmIng21
         'Panel3
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Location = New System.Drawing.Point(130, 86)
+        Me.Panel3.Location = New System.Drawing.Point(114, 126)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(104, 20)
         Me.Panel3.TabIndex = 150
@@ -402,7 +402,7 @@ Partial Class FrmIng21
         '
         Me.TxtMarbeteFin.BackColor = System.Drawing.SystemColors.Control
         Me.TxtMarbeteFin.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TxtMarbeteFin.Location = New System.Drawing.Point(248, 55)
+        Me.TxtMarbeteFin.Location = New System.Drawing.Point(342, 129)
         Me.TxtMarbeteFin.Name = "TxtMarbeteFin"
         Me.TxtMarbeteFin.Size = New System.Drawing.Size(89, 13)
         Me.TxtMarbeteFin.TabIndex = 38
@@ -410,7 +410,7 @@ Partial Class FrmIng21
         'Panel4
         '
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(246, 52)
+        Me.Panel4.Location = New System.Drawing.Point(340, 126)
         Me.Panel4.Name = "Panel4"
         Me.Panel4.Size = New System.Drawing.Size(91, 20)
         Me.Panel4.TabIndex = 154

@@ -347,6 +347,9 @@ Public Class FrmIng21
                 Else
                     DgvPedidos.DataSource = iClsDevuelveDts.DevuelveDTS("", "", "", 0).Tables(0)
                 End If
+                ' The pending quantity follows the ranges just saved or deleted, as when the order is chosen.
+                Pendientes = CInt(TxtTotalProducir.Text.Trim) - iClsDevuelveDts.DevuelveValor("sum(marb_total) as sumaMarbetes ", "tblMarbetes ", "where id_docto= " & TxtIdDocto.Text.Trim, "I")
+                txtPendientes.Text = Pendientes.ToString
             End If
 
         Catch ex As Exception

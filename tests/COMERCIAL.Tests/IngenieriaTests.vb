@@ -127,7 +127,7 @@ Public Class IngenieriaTests
         For Each c As Control In controles
             Dim delante As List(Of String) = c.Parent.Controls.Cast(Of Control).TakeWhile(Function(o) o IsNot c).
                 Where(Function(o) o.Visible AndAlso o.Bounds.IntersectsWith(c.Bounds)).Select(Function(o) o.Name).ToList()
-            Assert.True(delante.Count = 0 AndAlso c.Parent.ClientRectangle.Contains(c.Bounds), c.Name & " tapado por " & String.Join(", ", delante) & " o fuera de " & c.Parent.Name)
+            Assert.True(delante.Count = 0 AndAlso c.Parent.ClientRectangle.Contains(c.Bounds), c.Name & " " & c.Bounds.ToString & " tapado por " & String.Join(", ", delante) & " o fuera de " & c.Parent.Name & " " & c.Parent.ClientRectangle.ToString)
         Next
     End Sub
 
@@ -496,6 +496,8 @@ Public Class IngenieriaTests
         BorraSiembra()
     End Sub
 
+    ' Como el usuario: Ingeniería > Marbetes; la orden de 100 piezas con F3 y tres rangos: 101-150, uno de
+    ' 60 que pasa de los 50 pendientes y 151-200.
     <Fact>
     Public Sub MarbetesGuardaElRangoDeLaOrdenElegida()
         AbreEmpresaDemo()
@@ -508,31 +510,35 @@ Public Class IngenieriaTests
         Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9646)
         Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9646, '9646', 'TERMINADA', 9646)")
         Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
-        Dim frm As New FrmIng21
         Dim avisos As New List(Of String)
-        Using CierraAvisos(avisos)
-            frm.Show()
+        Dim pendientes As New List(Of String)
+        Dim rejilla As Integer
+        EnLaOpcion(Of FrmIng21)("M50016", avisos, Sub(frm)
+            AssertVisibles(frm.TxtMarbeteInicio, frm.TxtMarbeteFin)
             Using EligeEnBusqueda("9646A->OP", avisos)
                 Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
             End Using
-            Escribe(frm, "TxtMarbeteInicio", "101")
-            Escribe(frm, "TxtMarbeteFin", "150")
-            Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-        End Using
-        frm.Hide()
-        Dim pendientes As String = CType(Campo(frm, "txtPendientes"), TextBox).Text
-        Dim rejilla As Integer = CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount
-        Dim dt As DataTable = Sql("SELECT id_prod, marb_ini, marb_fin, marb_total FROM tblmarbetes WHERE id_docto = @p0", ident)
+            pendientes.Add(frm.txtPendientes.Text)
+            For Each rango As String() In {New String() {"101", "150"}, New String() {"151", "210"}, New String() {"151", "200"}}
+                frm.TxtMarbeteInicio.Text = rango(0)
+                frm.TxtMarbeteFin.Text = rango(1)
+                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                pendientes.Add(frm.txtPendientes.Text)
+            Next
+            rejilla = frm.DgvPedidos.RowCount
+        End Sub)
+        Dim dt As DataTable = Sql("SELECT id_prod, marb_ini, marb_fin, marb_total FROM tblmarbetes WHERE id_docto = @p0 ORDER BY marb_ini", ident)
         Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
         Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9646)
         Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9646)
         Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9646)
-        Assert.Equal({"Guardado correctamente"}, avisos.ToArray)
-        ' Producir 0: pendiente la cantidad de la orden (100); el rango 101-150 son 50 marbetes.
-        Assert.Equal("100", pendientes)
+        Assert.Equal({"Guardado correctamente", "No se pueden cargar mas marbetes de los pendientes", "Guardado correctamente"}, avisos.ToArray)
+        ' Producir 0: pendiente la cantidad de la orden (100), que baja con cada rango guardado.
+        Assert.Equal({"100", "50", "50", "0"}, pendientes.ToArray)
+        Assert.Equal(2, dt.Rows.Count)
         Assert.Equal(9646, CInt(dt.Rows(0)("id_prod")))
-        Assert.Equal(50, CInt(dt.Rows(0)("marb_total")))
-        Assert.Equal(1, rejilla)
+        Assert.Equal(50, CInt(dt.Rows(1)("marb_total")))
+        Assert.Equal(2, rejilla)
         BorraSiembra()
     End Sub
 

@@ -302,9 +302,9 @@ Partial Class FrmIng23
         Me.Panel3.Controls.Add(Me.btnRes)
         Me.Panel3.Controls.Add(Me.btnMulti)
         Me.Panel3.Controls.Add(Me.btnSum)
-        Me.Panel3.Location = New System.Drawing.Point(-245, -590)
+        Me.Panel3.Location = New System.Drawing.Point(10, 655)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(767, 600)
+        Me.Panel3.Size = New System.Drawing.Size(950, 58)
         Me.Panel3.TabIndex = 39
         '
         'btnComa
@@ -314,9 +314,9 @@ Partial Class FrmIng23
         Me.btnComa.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnComa.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnComa.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnComa.Location = New System.Drawing.Point(3, 20)
+        Me.btnComa.Location = New System.Drawing.Point(517, 20)
         Me.btnComa.Name = "btnComa"
-        Me.btnComa.Size = New System.Drawing.Size(180, 35)
+        Me.btnComa.Size = New System.Drawing.Size(60, 30)
         Me.btnComa.TabIndex = 45
         Me.btnComa.Text = ","
         Me.btnComa.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
@@ -329,9 +329,9 @@ Partial Class FrmIng23
         Me.btnParenDer.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnParenDer.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnParenDer.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnParenDer.Location = New System.Drawing.Point(581, 530)
+        Me.btnParenDer.Location = New System.Drawing.Point(453, 20)
         Me.btnParenDer.Name = "btnParenDer"
-        Me.btnParenDer.Size = New System.Drawing.Size(176, 40)
+        Me.btnParenDer.Size = New System.Drawing.Size(60, 30)
         Me.btnParenDer.TabIndex = 41
         Me.btnParenDer.Text = ")"
         Me.btnParenDer.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
@@ -344,9 +344,9 @@ Partial Class FrmIng23
         Me.btnParenIzq.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnParenIzq.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnParenIzq.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btnParenIzq.Location = New System.Drawing.Point(3, 481)
+        Me.btnParenIzq.Location = New System.Drawing.Point(389, 20)
         Me.btnParenIzq.Name = "btnParenIzq"
-        Me.btnParenIzq.Size = New System.Drawing.Size(179, 40)
+        Me.btnParenIzq.Size = New System.Drawing.Size(60, 30)
         Me.btnParenIzq.TabIndex = 42
         Me.btnParenIzq.Text = "("
         Me.btnParenIzq.TextImageRelation = System.Windows.Forms.TextImageRelation.TextAboveImage
@@ -356,7 +356,7 @@ Partial Class FrmIng23
         '
         Me.Label10.AutoSize = True
         Me.Label10.ForeColor = System.Drawing.Color.SteelBlue
-        Me.Label10.Location = New System.Drawing.Point(24, 19)
+        Me.Label10.Location = New System.Drawing.Point(5, 3)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(64, 13)
         Me.Label10.TabIndex = 38
@@ -366,7 +366,7 @@ Partial Class FrmIng23
         '
         Me.Label8.AutoSize = True
         Me.Label8.ForeColor = System.Drawing.Color.SteelBlue
-        Me.Label8.Location = New System.Drawing.Point(580, 19)
+        Me.Label8.Location = New System.Drawing.Point(600, 3)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(52, 13)
         Me.Label8.TabIndex = 37
@@ -379,9 +379,9 @@ Partial Class FrmIng23
         Me.btnAbs.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnAbs.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnAbs.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.btnAbs.Location = New System.Drawing.Point(1, 83)
+        Me.btnAbs.Location = New System.Drawing.Point(600, 20)
         Me.btnAbs.Name = "btnAbs"
-        Me.btnAbs.Size = New System.Drawing.Size(175, 60)
+        Me.btnAbs.Size = New System.Drawing.Size(100, 30)
         Me.btnAbs.TabIndex = 32
         Me.btnAbs.Text = "Abs (x)"
         Me.btnAbs.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
@@ -394,9 +394,9 @@ Partial Class FrmIng23
         Me.btnRaiz.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnRaiz.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnRaiz.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnRaiz.Location = New System.Drawing.Point(24, 426)
+        Me.btnRaiz.Location = New System.Drawing.Point(705, 20)
         Me.btnRaiz.Name = "btnRaiz"
-        Me.btnRaiz.Size = New System.Drawing.Size(322, 45)
+        Me.btnRaiz.Size = New System.Drawing.Size(100, 30)
         Me.btnRaiz.TabIndex = 31
         Me.btnRaiz.Text = "Sqr (x)"
         Me.btnRaiz.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
@@ -409,9 +409,9 @@ Partial Class FrmIng23
         Me.btnRound1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnRound1.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnRound1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnRound1.Location = New System.Drawing.Point(1, 125)
+        Me.btnRound1.Location = New System.Drawing.Point(810, 20)
         Me.btnRound1.Name = "btnRound1"
-        Me.btnRound1.Size = New System.Drawing.Size(170, 35)
+        Me.btnRound1.Size = New System.Drawing.Size(100, 30)
         Me.btnRound1.TabIndex = 39
         Me.btnRound1.Text = "Round(x,y)+-"
         Me.btnRound1.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
@@ -424,9 +424,9 @@ Partial Class FrmIng23
         Me.btnExp.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnExp.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnExp.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btnExp.Location = New System.Drawing.Point(581, 234)
+        Me.btnExp.Location = New System.Drawing.Point(261, 20)
         Me.btnExp.Name = "btnExp"
-        Me.btnExp.Size = New System.Drawing.Size(176, 36)
+        Me.btnExp.Size = New System.Drawing.Size(60, 30)
         Me.btnExp.TabIndex = 44
         Me.btnExp.Text = "^"
         Me.btnExp.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -440,9 +440,9 @@ Partial Class FrmIng23
         Me.btnDiv.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnDiv.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnDiv.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btnDiv.Location = New System.Drawing.Point(581, 103)
+        Me.btnDiv.Location = New System.Drawing.Point(197, 20)
         Me.btnDiv.Name = "btnDiv"
-        Me.btnDiv.Size = New System.Drawing.Size(175, 55)
+        Me.btnDiv.Size = New System.Drawing.Size(60, 30)
         Me.btnDiv.TabIndex = 43
         Me.btnDiv.Text = "/"
         Me.btnDiv.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -456,9 +456,9 @@ Partial Class FrmIng23
         Me.btnMod.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnMod.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnMod.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnMod.Location = New System.Drawing.Point(3, 140)
+        Me.btnMod.Location = New System.Drawing.Point(325, 20)
         Me.btnMod.Name = "btnMod"
-        Me.btnMod.Size = New System.Drawing.Size(181, 49)
+        Me.btnMod.Size = New System.Drawing.Size(60, 30)
         Me.btnMod.TabIndex = 33
         Me.btnMod.Text = "Mod"
         Me.btnMod.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
@@ -471,9 +471,9 @@ Partial Class FrmIng23
         Me.btnRes.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnRes.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnRes.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnRes.Location = New System.Drawing.Point(353, 204)
+        Me.btnRes.Location = New System.Drawing.Point(69, 20)
         Me.btnRes.Name = "btnRes"
-        Me.btnRes.Size = New System.Drawing.Size(182, 70)
+        Me.btnRes.Size = New System.Drawing.Size(60, 30)
         Me.btnRes.TabIndex = 40
         Me.btnRes.Text = "-"
         Me.btnRes.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -487,9 +487,9 @@ Partial Class FrmIng23
         Me.btnMulti.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnMulti.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnMulti.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.btnMulti.Location = New System.Drawing.Point(24, 351)
+        Me.btnMulti.Location = New System.Drawing.Point(133, 20)
         Me.btnMulti.Name = "btnMulti"
-        Me.btnMulti.Size = New System.Drawing.Size(179, 55)
+        Me.btnMulti.Size = New System.Drawing.Size(60, 30)
         Me.btnMulti.TabIndex = 43
         Me.btnMulti.Text = "*"
         Me.btnMulti.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
@@ -502,9 +502,9 @@ Partial Class FrmIng23
         Me.btnSum.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSum.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnSum.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnSum.Location = New System.Drawing.Point(3, 422)
+        Me.btnSum.Location = New System.Drawing.Point(5, 20)
         Me.btnSum.Name = "btnSum"
-        Me.btnSum.Size = New System.Drawing.Size(183, 49)
+        Me.btnSum.Size = New System.Drawing.Size(60, 30)
         Me.btnSum.TabIndex = 35
         Me.btnSum.Text = "+"
         Me.btnSum.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

@@ -254,6 +254,16 @@ Public Class FrmIng23
         End Try
     End Sub
 
+    ' F4 typed in the cell being edited reaches the grid's KeyDown, as Windows hands it on (Mono keeps it in the editing box).
+    Private Sub DgvFormulas_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DgvFormulas.EditingControlShowing
+        RemoveHandler e.Control.KeyDown, AddressOf EditorFormula_KeyDown
+        AddHandler e.Control.KeyDown, AddressOf EditorFormula_KeyDown
+    End Sub
+
+    Private Sub EditorFormula_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.F4 Then DgvFormulas_KeyDown(DgvFormulas, e)
+    End Sub
+
     Private Sub tsbEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEliminar.Click
 
         Try

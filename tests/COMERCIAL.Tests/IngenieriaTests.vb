@@ -31,6 +31,49 @@ Public Class IngenieriaTests
         Assert.Equal("0.67", EvaluaFormula("Round([A]/[B],2)", "A", "2", "B", "3").Replace(",", "."))
     End Sub
 
+    ' Como el usuario: Ingeniería > Catálogo de Fórmulas; dos valores, una fórmula armada con los botones
+    ' (y las variables tecleadas), F4 desde la celda en edición para la segunda, Evaluar y Guardar.
+    <Fact>
+    Public Sub FormulaArmadaConLosBotonesSeEvaluaYSeGuarda()
+        AbreEmpresaDemo()
+        BorraFormula("F9650")
+        Dim avisos As New List(Of String)
+        Dim resultado As String = Nothing
+        EnLaOpcion(Of FrmIng23)("M50033", avisos, Sub(frm)
+            AssertVisibles(frm.Panel3, frm.btnSum, frm.btnMulti, frm.btnComa, frm.btnParenDer, frm.btnRound1, frm.btnRaiz)
+            frm.TxtCodigo.Text = "F9650"
+            frm.dgvValores.Rows(0).SetValues("A", "1.5", "0")
+            Llama(frm, "dgvValores_KeyDown", frm.dgvValores, New KeyEventArgs(Keys.F1))
+            frm.dgvValores.Rows(1).SetValues("B", "2.2", "0")
+            Dim formula As DataGridViewCell = frm.DgvFormulas.Rows(0).Cells(0)
+            frm.DgvFormulas.CurrentCell = formula
+            Dim boton As Action(Of Button) = Sub(b) Llama(frm, "btnSum_Click", b, EventArgs.Empty)
+            boton(frm.btnRound1) : formula.Value &= "[A]" : boton(frm.btnMulti) : formula.Value &= "[B]"
+            boton(frm.btnComa) : formula.Value &= "1" : boton(frm.btnParenDer)
+            Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+            resultado = frm.txtResult.Text
+            ' F4 tecleado en la celda que se edita agrega el renglón de la segunda fórmula.
+            frm.DgvFormulas.BeginEdit(False)
+            Llama(frm.DgvFormulas.EditingControl, "OnKeyDown", New KeyEventArgs(Keys.F4))
+            frm.DgvFormulas.EndEdit()
+            frm.DgvFormulas.CurrentCell = frm.DgvFormulas.Rows(1).Cells(0)
+            boton(frm.btnRaiz) : frm.DgvFormulas.Rows(1).Cells(0).Value &= "[B]" : boton(frm.btnParenDer)
+            Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+        End Sub)
+        Dim formulas As String() = Sql("SELECT F.formula FROM tblformulas F INNER JOIN tblnombreformula N ON N.idnomform = F.idnomform WHERE N.nombre = @p0 ORDER BY F.idformula", "F9650").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToArray
+        BorraFormula("F9650")
+        Assert.Equal({"La transacción se realizó de forma correcta"}, avisos.ToArray)
+        Assert.Equal("3.3", resultado.Replace(",", "."))
+        Assert.Equal({"Round([A]*[B],1)", "Sqr([B])"}, formulas)
+    End Sub
+
+    Private Shared Sub BorraFormula(nombre As String)
+        For Each tabla As String In {"tblformulas", "tblvalorformula"}
+            Sql("DELETE FROM " & tabla & " WHERE idnomform IN (SELECT idnomform FROM tblnombreformula WHERE nombre = @p0)", nombre)
+        Next
+        Sql("DELETE FROM tblnombreformula WHERE nombre = @p0", nombre)
+    End Sub
+
     <Fact>
     Public Sub AnalisisDeEstructuraLlenaElArbolAlAbrirse()
         AbreEmpresaDemo()

@@ -89,7 +89,7 @@ Partial Public Class FrmIng24
             cargarExplosion()
         End If
 
-        Dim unidades As Double = 0
+        Dim unidades As Double = -1
         Dim tprov As Double
         ' A "0" in column 4 means nothing can be built, so 0.00 is shown and the rest is skipped.
         ' The loop starts at row 1, so the first row is not checked.
@@ -99,14 +99,15 @@ Partial Public Class FrmIng24
                 Exit Sub
             End If
         Next
-        ' Only HDR rows limit the result, and unidades keeps the smallest count found among them.
+        ' Only the component rows (those with a count under Unidades, existence / required) limit the
+        ' result, and unidades keeps the smallest count found among them.
         For i = 0 To tgvListaMat.Rows.Count - 1
-            If tgvListaMat.Item(2, i).Value = "HDR" Then
+            If Convert.ToString(tgvListaMat.Item(6, i).Value) <> "" Then
                 If i < tgvListaMat.Rows.Count - 1 Then
                     tprov = 0
                     For II = i + 1 To tgvListaMat.Rows.Count - 1
                         ' Adds column 5 of every later row whose column 0 equals this row's column
-                        ' 2 value, which is "HDR".
+                        ' 2 value (its process).
                         If tgvListaMat.Item(2, i).Value = tgvListaMat.Item(0, II).Value Then
                             tprov += tgvListaMat.Item(5, II).Value
                         End If
@@ -117,9 +118,9 @@ Partial Public Class FrmIng24
                     End If
                 End If
                 If unidades > tgvListaMat.Item(6, i).Value Then
-                    unidades = tgvListaMat.Item(1, i).Value
-                ElseIf unidades = 0 Then
-                    unidades = tgvListaMat.Item(4, i).Value
+                    unidades = tgvListaMat.Item(6, i).Value
+                ElseIf unidades = -1 Then
+                    unidades = tgvListaMat.Item(6, i).Value
                 End If
                 If tprov > 0 Then
                     ' Dividing column 11 by the combined quantity gives how many times it fits,
@@ -131,7 +132,8 @@ Partial Public Class FrmIng24
                 End If
             End If
         Next
-        ' Only whole units can be built, so the fraction is dropped and 2.4 shows as 2.
-        lblUnidades.Text = Math.Truncate(unidades)
+        ' Only whole units can be built, so the fraction is dropped and 2.4 shows as 2; no component
+        ' row, or a stock below zero, gives 0.
+        lblUnidades.Text = Math.Truncate(Math.Max(unidades, 0))
     End Sub
 End Class

@@ -22,11 +22,10 @@ Partial Public Class FrmIng24
             Else
                 ' Cleared first so repeated exports don't pile up rows from earlier clicks.
                 grdExplosion.Rows.Clear()
-                ' Stops one short of the last row, so the final row of the tree grid is never
-                ' copied.
-                For idRowG = 0 To tgvListaMat.Rows.Count - 2
+                ' Every row of the tree grid is copied (it has no new-row line).
+                For idRowG = 0 To tgvListaMat.Rows.Count - 1
                     ' The argument order must match grdExplosion's column order. The blank strings
-                    ' fill the columns this form leaves empty, so existences and total cost land
+                    ' fill the columns this form leaves empty, so existences and units land
                     ' in the last two columns.
                     grdExplosion.Rows.Add(tgvListaMat.Item("cProce", idRowG).Value, "", tgvListaMat.Item("cCodigoP", idRowG).Value, tgvListaMat.Item("cNomProd", idRowG).Value, tgvListaMat.Item("cUnidad", idRowG).Value, tgvListaMat.Item("cRequerido", idRowG).Value, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", tgvListaMat.Item("cExistencias", idRowG).Value, tgvListaMat.Item("cCostoTot", idRowG).Value)
                 Next

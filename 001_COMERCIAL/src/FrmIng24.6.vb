@@ -48,8 +48,8 @@ Partial Class FrmIng24
         Me.SALIDA_ACT = New DataGridViewTextBoxColumn() : Me.SALIDA_ACT.Name = "SALIDA_ACT" : Me.SALIDA_ACT.HeaderText = "SALIDA_ACT"
         Me.ident = New DataGridViewTextBoxColumn() : Me.ident.Name = "ident" : Me.ident.HeaderText = "Ident"
         Me.UNIDADADMIN = New DataGridViewTextBoxColumn() : Me.UNIDADADMIN.Name = "UNIDADADMIN" : Me.UNIDADADMIN.HeaderText = "UNIDADADMIN"
-        Me.cCostoProd = New DataGridViewTextBoxColumn() : Me.cCostoProd.Name = "cCostoProd" : Me.cCostoProd.HeaderText = "Costo unitario"
-        Me.cCostoTotal = New DataGridViewTextBoxColumn() : Me.cCostoTotal.Name = "cCostoTotal" : Me.cCostoTotal.HeaderText = "Costo total"
+        Me.cCostoProd = New DataGridViewTextBoxColumn() : Me.cCostoProd.Name = "cCostoProd" : Me.cCostoProd.HeaderText = "Existencias"
+        Me.cCostoTotal = New DataGridViewTextBoxColumn() : Me.cCostoTotal.Name = "cCostoTotal" : Me.cCostoTotal.HeaderText = "Unidades"
         Me.DataGridViewTextBoxColumn1 = New DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn2 = New DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn3 = New DataGridViewTextBoxColumn()

@@ -398,35 +398,49 @@ Public Class IngenieriaTests
     ' FrmIng13 no se abre aquí: su diseñador pasa por la capa de protección (p. ej. BorderStyle de
     ' grdExplosion), así que Analizar/Excel no tienen prueba.
 
+    ' Como el usuario: Ingeniería > Implosión lista de materiales; el producto con F3 y Excel. Sus dos
+    ' componentes: MP9604 (2 por pieza, 12 en existencia) y MP9605 (1.5 por pieza, 6 en existencia).
     <Fact>
     Public Sub ImplosionMuestraLoRequeridoYLaExistenciaDelComponente()
         AbreEmpresaDemo()
         SiembraEstructura()
-        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", 9605)
-        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (@p0, 9604, 1, 12, 1, 1, @p1)", 9605, Today.AddDays(-1))
-        Dim frm As New FrmIng24
+        SiembraProducto(9605, "MP9605", "MATERIA SEGUNDA")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('E9603', 'MP9605', 'MATERIA SEGUNDA', 9605, 9603, 'OPERACION', 0, 3, '1', 1.5, 'P96', 1)")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9605, 9606)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (9605, 9604, 1, 12, 1, 1, @p0), (9606, 9605, 1, 6, 1, 1, @p0)", Today.AddDays(-1))
         Dim avisos As New List(Of String)
-        Using CierraAvisos(avisos)
-            frm.Show()
+        Dim filas As New List(Of String())
+        Dim unidades As String = Nothing
+        Dim inicio As Date = Now.AddSeconds(-1)
+        EnLaOpcion(Of FrmIng24)("M50017", avisos, Sub(frm)
             Using EligeEnBusqueda("PT9603", avisos)
                 Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
             End Using
-        End Using
-        frm.Hide()
-        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", 9605)
-        Dim lista As DataGridView = CType(Campo(frm, "tgvListaMat"), DataGridView)
-        Dim filas As String = String.Join(" / ", lista.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(";", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))))
-        Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & " || " & filas)
-        ' Raíz PT9603 y su componente: 2 requeridos por pieza, 12 en existencia, alcanza para 6.
-        Assert.Equal("PT9603", Convert.ToString(lista.Rows(0).Cells(0).Value))
-        Dim componente As DataGridViewRow = lista.Rows(1)
-        Assert.Equal("MP9604", Convert.ToString(componente.Cells(0).Value))
-        ' Sin factor de conversión la unidad va sola (antes "PZA/NULL").
-        Assert.Equal("PZA", Convert.ToString(componente.Cells(3).Value).Trim)
-        Assert.Equal(2D, CDec(componente.Cells(4).Value))
-        Assert.Equal(12D, CDec(componente.Cells(5).Value))
-        Assert.Equal(6D, CDec(componente.Cells(6).Value))
+            filas.AddRange(frm.tgvListaMat.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value).Trim).ToArray))
+            unidades = frm.lblUnidades.Text
+            Llama(frm, "tstExcel_Click", frm, EventArgs.Empty)
+        End Sub)
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9605, 9606)")
         BorraSiembra()
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & " || " & String.Join(" / ", filas.Select(Function(f) String.Join(";", f))))
+        ' Raíz PT9603 y sus componentes: MP9604 alcanza para 6, MP9605 para 4; se pueden fabricar 4.
+        Assert.Equal("PT9603", filas(0)(0))
+        Dim componente As String() = filas.First(Function(f) f(0) = "MP9604")
+        ' Sin factor de conversión la unidad va sola (antes "PZA/NULL").
+        Assert.Equal("PZA", componente(3))
+        Assert.Equal(2D, CDec(componente(4)))
+        Assert.Equal(12D, CDec(componente(5)))
+        Assert.Equal(6D, CDec(componente(6)))
+        Assert.Equal("4", unidades)
+        ' El libro lleva todos los renglones, con la existencia y las unidades bajo sus títulos.
+        Using xl As New ClosedXML.Excel.XLWorkbook(UltimoLibro(inicio))
+            Dim hoja = xl.Worksheet(1)
+            Dim columna As Func(Of String, Integer) = Function(titulo) hoja.Row(2).CellsUsed().First(Function(c) c.GetString() = titulo).Address.ColumnNumber
+            Dim renglon = hoja.RowsUsed().First(Function(r) r.CellsUsed().Any(Function(c) c.GetString() = "MP9605"))
+            Assert.Equal(6D, renglon.Cell(columna("Existencias")).GetValue(Of Decimal))
+            Assert.Equal(4D, renglon.Cell(columna("Unidades")).GetValue(Of Decimal))
+            Assert.Contains(hoja.CellsUsed(), Function(c) c.GetString() = "MP9604")
+        End Using
     End Sub
 
 

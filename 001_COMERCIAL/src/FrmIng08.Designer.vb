@@ -288,7 +288,7 @@ Partial Class FrmIng08
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(53, 10)
+        Me.Label2.Location = New System.Drawing.Point(290, 10)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(119, 13)
         Me.Label2.TabIndex = 4
@@ -306,7 +306,7 @@ Partial Class FrmIng08
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(290, 10)
+        Me.Label10.Location = New System.Drawing.Point(53, 10)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(106, 13)
         Me.Label10.TabIndex = 0

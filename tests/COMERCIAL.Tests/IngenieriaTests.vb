@@ -361,6 +361,9 @@ Public Class IngenieriaTests
         Dim avisos As New List(Of String)
         Using CierraAvisos(avisos)
             Llama(frm, "FRMING08_Load", frm, EventArgs.Empty)
+            ' Cada título de unidad queda sobre su caja: la de estructura y la comercial (del anfitrión).
+            Assert.True(Math.Abs(frm.Label2.Left - frm.txtUEstruc.Left) < Math.Abs(frm.Label2.Left - frm.txtUAdmin.Left), frm.Label2.Text)
+            Assert.True(Math.Abs(frm.Label10.Left - frm.txtUAdmin.Left) < Math.Abs(frm.Label10.Left - frm.txtUEstruc.Left), frm.Label10.Text)
             Dim productos As DataGridView = CType(Campo(frm, "dgvProductos"), DataGridView)
             productos.CurrentCell = productos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codigop").Value.ToString.Trim = "MP9602").Cells("codigop")
             Escribe(frm, "txtFacConv", "2.5")

@@ -110,8 +110,8 @@ Partial Public Class FrmPln06
 
                         If textGrid.Contains(".") Then
 
-                            longMax = CInt(textGrid.Split(".")(0).ToString.Length)
-                            ' Once a dot is present, a key is accepted only while the part before
+                            longMax = CInt(textGrid.Split(".")(1).ToString.Length)
+                            ' Once a dot is present, a key is accepted only while the part after
                             ' the dot is shorter than dec and the text has at most longint + dec -
                             ' 1 characters, which is 19 when dec = 2.
                             If longMax < dec And CInt(textGrid.Length) <= longint + dec - 1 Then

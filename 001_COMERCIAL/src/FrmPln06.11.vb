@@ -50,7 +50,7 @@ Partial Public Class FrmPln06
     Private Sub FrmPln06_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim iPos As Integer = Me.DgvPedidos.Rows.Count
         Try
-            Dim existe = iClsDevuelveDts.DevuelveValor("folio", "transacciodocto", "where folio = " & Val(txtFolio.Text), "S")
+            Dim existe = iClsDevuelveDts.DevuelveValor("iddocto", "transacciodocto", "where folio = " & Val(txtFolio.Text), "S")
             If existe <> "NULL" Then
                 Dim dts = iClsDevuelveDts.DevuelveDTS("idmovi", "transacciomovi", "where iddocto = " & CStr(CInt(existe)), 0).Tables(0)
                 For i As Integer = 1 To Me.DgvPedidos.Rows.Count

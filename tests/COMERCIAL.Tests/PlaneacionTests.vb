@@ -176,8 +176,8 @@ Public Class PlaneacionTests
         BorraOrden(9104)
     End Sub
 
-    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1 (búsquedas F3),
-    ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar.
+    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 25.5 en el almacén 1 (búsquedas F3),
+    ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar y Salir la cierra.
     <Fact>
     Public Sub OrdenDeProduccionManualDivididaSeGuarda()
         AbreEmpresaDemo()
@@ -190,6 +190,7 @@ Public Class PlaneacionTests
         If valida44 Then Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (44, 102, 0, 0)")
         Dim estructura As Boolean = Sql("SELECT codigo FROM estruc_producto WHERE idprodu01=1 AND padre='0'").Rows.Count = 0
         If estructura Then Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E-PT001', 'PT001-HIJOS', 1, 77, 'ENS', 0, 1, '1', 2, 'ENSAMBLE', 1)")
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmPln06
@@ -210,28 +211,40 @@ Public Class PlaneacionTests
                 End Using
                 Assert.Equal(celda.Item2, CStr(grid(celda.Item1, 0).Value))
             Next
+            ' la cantidad se teclea en la celda; cada tecla pasa por la validación de la rejilla
             Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(3, 0))
-            grid(3, 0).Value = "10.00"
+            Dim tecleado As String = ""
+            For Each c As Char In "25.5"
+                Dim tecla As New KeyPressEventArgs(c)
+                Llama(frm, "Valid", grid, tecla)
+                If Not tecla.Handled Then tecleado &= c
+            Next
+            grid(3, 0).Value = tecleado
             Llama(frm, "DgvPedidos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
+            Assert.Equal("25.50", grid(3, 0).Value)
             Llama(frm, "btnDivProd_Click", frm, EventArgs.Empty)
             CType(Campo(frm, "rdbDivOrd"), RadioButton).Checked = True
             CType(Campo(frm, "txtDivPart"), TextBox).Text = "2"
             Llama(frm, "btnAcepDiv_Click", frm, EventArgs.Empty)
             Llama(frm, "ToolStripButton9_Click", frm, EventArgs.Empty)
             Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-            Assert.Equal({"Transacción realizada con éxito"}, avisos)
             Assert.Equal(2, grid.RowCount)
             Assert.Equal("PT001", grid(0, 1).Value)
             Assert.NotEqual("", CStr(grid(7, 1).Value))
+            ' recién guardada, Salir cierra sin preguntar
+            Llama(frm, "TsbSalir_Click", frm, EventArgs.Empty)
+            Assert.Equal({"Transacción realizada con éxito"}, avisos)
+            Assert.True(frm.IsDisposed)
         End Using
                     End Sub)
         Dim movs As DataTable = Sql("SELECT m.codprod, m.unidades, m.consec FROM transacciomovi m INNER JOIN transacciodocto d ON m.iddocto=d.iddocto WHERE d.concep='OP' AND d.folio=9500 ORDER BY m.consec")
         Assert.Equal(2, movs.Rows.Count)
-        Assert.Equal(5D, CDec(movs.Rows(1)(1)))
+        Assert.Equal(12.75D, CDec(movs.Rows(1)(1)))
         Assert.Equal(2, Sql("SELECT partida FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP' AND estado=20").Rows.Count)
         If diasCapacidad Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=14")
         If valida44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
         If estructura Then Sql("DELETE FROM estruc_producto WHERE idprodu01=1 AND codigo='E-PT001'")
+        OdbConnection.iDecimalesUnidades = 0
         Sql("DELETE FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP'")
         Sql("DELETE FROM seguimientolog WHERE cfolio=9500 AND tipodoc='OP'")
         BorraOrden(9500)

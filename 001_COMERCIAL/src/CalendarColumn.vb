@@ -31,8 +31,9 @@ Public Class CalendarCell
     End Sub
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
+        ' Mono's grid already holds the control, and its text-box cell would put a text box in its place.
+        If ctl.Parent IsNot DataGridView Then MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         If Value Is Nothing OrElse IsDBNull(Value) OrElse Not IsDate(Value) Then
             ctl.Value = CType(DefaultNewRowValue, Date)
         Else

@@ -90,7 +90,7 @@ Partial Public Class FRMPLN04
             If UltimoCodigo = row("Codigop").Trim Then
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value.ToString() + " / " + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")"
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).ToolTipText = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).ToolTipText() + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")" + vbNewLine
-                dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value = CInt(dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value.ToString()) + CInt(row("U").ToString.Trim).ToString()
+                dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value = CDbl(dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value.ToString()) + CDbl(row("U").ToString.Trim).ToString()
 
                 PedidoAgrupado.idDocumentoOrigen = row("IDDOC").ToString.Trim
                 PedidoAgrupado.idMovimientoOrigen = row("IDM").ToString.Trim
@@ -162,7 +162,7 @@ Partial Public Class FRMPLN04
             If UltimoCodigo = row("Codigop").Trim Then
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(5).Value.ToString() + " / " + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")"
                 dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(13).ToolTipText = dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(13).ToolTipText() + row("Cliente").ToString.Trim + "(" + row("U").ToString.Trim + ")" + vbNewLine
-                dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value = CInt(dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value.ToString()) + CInt(row("U").ToString.Trim).ToString()
+                dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value = CDbl(dgvDetallesNP.Rows(dgvDetallesNP.Rows.Count - 1).Cells(4).Value.ToString()) + CDbl(row("U").ToString.Trim).ToString()
 
                 PedidoAgrupadoActualizado.idDocumentoOrigen = row("IDDOC").ToString.Trim
                 PedidoAgrupadoActualizado.idMovimientoOrigen = row("IDM").ToString.Trim

@@ -336,8 +336,9 @@ Public Class PlaneacionTests
         Sql("DELETE FROM seguimiento WHERE cfolio IN (9628, 9629)")
     End Sub
 
-    ' Trabajo: pedidos agrupados (FRMPLN04), camino SQL: Nuevo, marcar los pedidos 9630 (3 piezas de
-    ' PT001) y 9631 (4), Agrupar: una partida de 7 con los dos clientes; Guardar crea el pedido agrupado.
+    ' Trabajo: pedidos agrupados (FRMPLN04), camino SQL: Nuevo, marcar los pedidos 9630 (3.5 piezas de
+    ' PT001) y 9631 (4.25), Agrupar: una partida de 7.75 con los dos clientes, su fecha elegida en el calendario
+    ' de la celda; Guardar crea el pedido agrupado.
     <Fact>
     Public Sub PedidosAgrupadosJuntaLosPedidosDelMismoProducto()
         AbreEmpresaDemo()
@@ -356,10 +357,11 @@ Public Class PlaneacionTests
         Sql("INSERT INTO admAlmacenes (CIDALMACEN, CCODIGOALMACEN, CNOMBREALMACEN) VALUES (9632, '(Ninguno)', '(Ninguno)')")
         For Each folio As Integer In {9630, 9631}
             Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
-            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, folio - 9627)
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, If(folio = 9630, 3.5, 4.25))
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 20, 'P', '')", folio)
         Next
         Dim avisos As New List(Of String)
+        Dim fecha As Date
         Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN04
             frm.Show()
             Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker)
@@ -377,8 +379,15 @@ Public Class PlaneacionTests
             Dim agrupado As DataGridView = CType(Campo(frm, "dgvDetallesNP"), DataGridView)
             Assert.Equal(1, agrupado.Rows.Count)
             Assert.Equal("PT001", agrupado.Rows(0).Cells(2).Value)
-            Assert.Equal("7", agrupado.Rows(0).Cells(4).Value.ToString)
-            Assert.Equal("CLIENTE 9630(3) / CLIENTE 9631(4)", agrupado.Rows(0).Cells(5).Value)
+            Assert.Equal("7.75", agrupado.Rows(0).Cells(4).Value.ToString)
+            Assert.Equal("CLIENTE 9630(3.5) / CLIENTE 9631(4.25)", agrupado.Rows(0).Cells(5).Value)
+            ' la fecha de la partida se elige en el calendario de su celda
+            fecha = CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value.Date.AddDays(-2)
+            agrupado.CurrentCell = agrupado.Rows(0).Cells("Fecha")
+            agrupado.BeginEdit(True)
+            CType(agrupado.EditingControl, DateTimePicker).Value = fecha
+            agrupado.EndEdit()
+            Assert.Equal(fecha, CDate(agrupado.Rows(0).Cells("Fecha").Value).Date)
             ' Guardar: el pedido agrupado va al sistema anfitrión por su SDK y la agrupación a TBL00005tk y seguimiento.
             Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso CType(Campo(frm, "tsbAceptar"), ToolStripButton).Enabled)
@@ -391,8 +400,9 @@ Public Class PlaneacionTests
         Dim destino As Object = agrupacion.Rows(0)(1)
         Assert.Equal(destino, agrupacion.Rows(1)(1))
         Assert.Equal(agrupacion.Rows(0)(2), agrupacion.Rows(1)(2))
-        Dim movimiento As DataRow = Sql("SELECT CIDPRODUCTO, CUNIDADES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", agrupacion.Rows(0)(2)).Rows(0)
-        Assert.Equal({1D, 7D}, {CDec(movimiento(0)), CDec(movimiento(1))})
+        Dim movimiento As DataRow = Sql("SELECT CIDPRODUCTO, CUNIDADES, CFECHAEXTRA FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", agrupacion.Rows(0)(2)).Rows(0)
+        Assert.Equal({1D, 7.75D}, {CDec(movimiento(0)), CDec(movimiento(1))})
+        Assert.Equal(fecha, CDate(movimiento(2)))
         Dim folioAgrupado As Object = Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", destino)(0)(0)
         Assert.Equal(1, Sql("SELECT cfolio FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado).Rows.Count)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado)

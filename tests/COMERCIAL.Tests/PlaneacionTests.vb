@@ -492,8 +492,9 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: pizarrón electrónico (FrmPln03) con el ciclo "P9700" (lunes a viernes, 3 turnos) y la
-    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga y pinta sus seis
-    ' turnos, y Agregar y Quitar alargan y acortan la orden un turno (su fin se recalcula desde su inicio).
+    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga; la orden, elegida con F3
+    ' como folio inicial y final, se ve en sus cajas; Aceptar pinta sus seis turnos, y Agregar y Quitar alargan
+    ' y acortan la orden un turno (su fin se recalcula desde su inicio).
     <Fact>
     Public Sub PizarronAlargaYAcortaLaOrdenUnTurno()
         AbreEmpresaDemo()
@@ -508,6 +509,10 @@ Public Class PlaneacionTests
         Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, proceso, maquina, molde, finicial, tinicial, ffinal, tfinal, turno_ex, bnolaboral, producir, pxhora, durhoras, cancel_vir, bcierrecos, ent_prod) " &
             "VALUES ('0', 'PT001', 1, 1, 9700, '', 'OP', '', 'S1', 'PR97', 'MQ97', 'MD97', '07/01/2030', 1, '08/01/2030', 3, 0, 0, 100, 10, 48, 0, 0, 0)")
         Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")(0)(0))
+        ' liberada a producción (estado 21 del catálogo de seguimiento): la búsqueda F3 de folios la lista
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9700, 21, 'OP', '')")
+        Dim estado21 As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident=21 AND ctipodoc=10").Rows.Count = 0
+        If estado21 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (21, 'EN PRODUCCION', 'EN PRODUCCION', 10)")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmPln03
@@ -518,7 +523,16 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             CType(Campo(frm, "CmbTurno"), ComboBox).SelectedValue = idturno
             CType(Campo(frm, "dtpMapa"), DateTimePicker).Value = New Date(2030, 1, 7)
-            Llama(frm, "iniciaProceso")
+            ' los folios inicial y final se eligen con F3 y se ven en sus cajas; Aceptar redibuja el tablero
+            For Each folio In {Tuple.Create("btnFolioIni_Click", "txtFolioIni"), Tuple.Create("btnFolioFin_Click", "txtFolioFin")}
+                Using b As Timer = EligeEnBusqueda("9700->OP", avisos)
+                    Llama(frm, folio.Item1, frm, EventArgs.Empty)
+                End Using
+                Dim caja As TextBox = CType(Campo(frm, folio.Item2), TextBox)
+                Assert.Equal("9700->OP", caja.Text)
+                Assert.Same(caja, caja.Parent.GetChildAtPoint(caja.Location + New System.Drawing.Size(caja.Width \ 2, caja.Height \ 2)))
+            Next
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
             Dim fila As DataGridViewRow = mapa.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "MQ97")
             Dim colores As System.Drawing.Color() = {CType(Campo(frm, "Panel6"), Panel).BackColor, CType(Campo(frm, "Panel11"), Panel).BackColor}
             Assert.Equal(6, fila.Cells.Cast(Of DataGridViewCell).Count(Function(c) colores.Contains(c.Style.BackColor)))
@@ -532,9 +546,11 @@ Public Class PlaneacionTests
         End Using
                     End Sub)
         BorraPizarron()
+        If estado21 Then Sql("DELETE FROM tblconceptostk WHERE ident=21 AND ctipodoc=10")
     End Sub
 
     Private Shared Sub BorraPizarron()
+        Sql("DELETE FROM seguimiento WHERE cfolio=9700 AND tipodoc='OP'")
         Sql("DELETE FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")
         Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio=9700")
         Sql("DELETE FROM tblturnos WHERE nombregrup='P9700'")

@@ -670,7 +670,7 @@ Partial Public Class ClsFuncionesSDK
                         Else
                             Dim AlmacenT As String, at As String
                             If MovAlmacen = 1 Then
-                                AlmacenT = If(DgvMovimiento.Columns.Contains("columna10"), Trim(DgvMovimiento.Rows.Item(xr).Cells("columna10").Value), "")
+                                AlmacenT = Trim(DgvMovimiento.Rows.Item(xr).Cells(If(bBanAuto = 0, "Column5", "Column5Auto")).Value)
                                 If ponFolio = 1 Then
                                     at = Trim(DgvMovimiento.Rows.Item(xr).Cells("Column4").Value)
                                 End If

@@ -249,7 +249,7 @@ Public Class FrmAlm03
                     If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
                         cdatodocumentos = iclsDevuelveDts.DevuelveValor("ctextoex01", "mgw10010", "WHERE Ciddocum01=" & idDocto & "AND ctextoex01 like '%" & clave & "%' OR ctextoex01 like '%X%'", "S").Trim
                     Else
-                        cdatodocumentos = iclsDevuelveDts.DevuelveValor("CTEXTOEXTRA1", "admDocumentos", "WHERE CIDDOCUMENTO=" & idDocto & "AND CTEXTOEXTRA1 like '%" & clave & "%' OR CTEXTOEXTRA1 like '%X%'", "S").Trim
+                        cdatodocumentos = iclsDevuelveDts.DevuelveValor("CTEXTOEXTRA1", "admMovimientos", "WHERE CIDDOCUMENTO=" & idDocto & "AND CTEXTOEXTRA1 like '%" & clave & "%' OR CTEXTOEXTRA1 like '%X%'", "S").Trim
                     End If
                     If cdatodocumentos <> "NULL" Then
                         llenaGrid()

@@ -238,6 +238,8 @@ Public Class FrmGen001_Empresas
             ' Reconnects once tables and indexes are in place.
             OdbConnection.CreaConnection(BaseDatos, OdbConnection.sTipoSistema)
             OdbConnection.iDecimalesUnidades = Val(ClsCreaConnect.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=26 AND ctipodoc=120", "S"))
+            ' Los decimales de precio son los del sistema administrativo, como los leen FrmVts03 y la devolución comercial.
+            OdbConnection.iDecimalesPrecioVenta = Val(ClsCreaConnect.DevuelveValor(If(OdbConnection.sTipoSistema = "AdminPAQ", "cdecimal02", "CDECIMALESPRECIOVENTA"), If(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10000", "admParametros"), "", "S"))
 
             bInicializaPri = 2
             Me.Close()

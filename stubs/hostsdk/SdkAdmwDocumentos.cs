@@ -285,7 +285,10 @@ namespace HostSdk
                 datosDoc = null;
                 if (idDocumento == 0 || !ExisteDocumento(idDocumento)) return ErrDocumento;
                 foreach (var m in Consulta("SELECT CIDMOVIMIENTO FROM admMovimientos WHERE CIDDOCUMENTO = @p0", idDocumento))
+                {
                     BorraLigas(Convert.ToInt32(m[0]));
+                    Existencia(Convert.ToInt32(m[0]), -1);
+                }
                 Ejecuta("DELETE FROM admMovimientos WHERE CIDDOCUMENTO = @p0", idDocumento);
                 Ejecuta("DELETE FROM admDocumentos WHERE CIDDOCUMENTO = @p0", idDocumento);
                 idDocumento = 0; idMovimiento = 0; datosMov = null;
@@ -301,6 +304,8 @@ namespace HostSdk
                 var f = Fila("SELECT CCANCELADO FROM admDocumentos WHERE CIDDOCUMENTO = @p0", idDocumento);
                 if (f == null) return ErrDocumento;
                 if (Numero(f[0]) != 0) return ErrCancelado;
+                foreach (var m in Consulta("SELECT CIDMOVIMIENTO FROM admMovimientos WHERE CIDDOCUMENTO = @p0", idDocumento))
+                    Existencia(Convert.ToInt32(m[0]), -1);
                 Ejecuta("UPDATE admDocumentos SET CCANCELADO = 1 WHERE CIDDOCUMENTO = @p0", idDocumento);
                 return 0;
             });
@@ -337,6 +342,7 @@ namespace HostSdk
                     { "CAFECTAEXISTENCIA", AfectaExistencia(d[0]) }
                 };
                 Inserta("admMovimientos", datos);
+                Existencia(id, 1);
                 idDocumento = aIdDocumento; idMovimiento = id; datosMov = null;
                 return 0;
             });
@@ -350,6 +356,28 @@ namespace HostSdk
             if (idDocumentoDe == null || !TieneColumna("admDocumentosModelo", "CAFECTAEXISTENCIA")) return 0;
             var f = Fila("SELECT CAFECTAEXISTENCIA FROM admDocumentosModelo WHERE CIDDOCUMENTODE = @p0", idDocumentoDe);
             return f == null || f[0] == null ? 0 : (int)Numero(f[0]);
+        }
+
+        /// <summary>
+        /// Keeps the host's stock (admExistenciaCosto: exercise of the movement's year, product,
+        /// warehouse, the month's entries or exits) as a movement that affects stock is posted
+        /// (signo 1) or taken back (signo -1).
+        /// </summary>
+        static void Existencia(int idMov, int signo)
+        {
+            var m = Fila("SELECT CIDPRODUCTO, CIDALMACEN, CUNIDADES, CAFECTAEXISTENCIA, CFECHA FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", idMov);
+            if (m == null || m[3] == null || m[4] == null) return;
+            int afecta = (int)Numero(m[3]);
+            if (afecta != 1 && afecta != 2) return;
+            DateTime fecha = Fecha(m[4]);
+            var ejercicio = Fila("SELECT CIDEJERCICIO FROM admEjercicios WHERE CEJERCICIO = @p0", fecha.Year);
+            if (ejercicio == null) return;
+            string columna = (afecta == 1 ? "CENTRADASPERIODO" : "CSALIDASPERIODO") + fecha.Month;
+            object[] llave = { ejercicio[0], m[0], m[1] ?? 0 };
+            if (Fila("SELECT CIDPRODUCTO FROM admExistenciaCosto WHERE CIDEJERCICIO = @p0 AND CIDPRODUCTO = @p1 AND CIDALMACEN = @p2 AND CTIPOEXISTENCIA = 1", llave) == null)
+                Ejecuta("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CTIPOEXISTENCIA) VALUES (@p0, @p1, @p2, 1)", llave);
+            Ejecuta("UPDATE admExistenciaCosto SET " + columna + " = COALESCE(" + columna + ", 0) + @p3 " +
+                    "WHERE CIDEJERCICIO = @p0 AND CIDPRODUCTO = @p1 AND CIDALMACEN = @p2 AND CTIPOEXISTENCIA = 1", llave[0], llave[1], llave[2], signo * Numero(m[2]));
         }
 
         public static int fBuscarIdMovimiento(int aIdMovimiento)
@@ -402,7 +430,9 @@ namespace HostSdk
                 var datos = datosMov;
                 if (idMovimiento != 0)
                 {
+                    Existencia(idMovimiento, -1);
                     Actualiza("admMovimientos", datos, "CIDMOVIMIENTO", idMovimiento);
+                    Existencia(idMovimiento, 1);
                     datosMov = null;
                     return 0;
                 }
@@ -422,6 +452,7 @@ namespace HostSdk
                 int id = SiguienteId("admMovimientos", "CIDMOVIMIENTO");
                 datos["CIDMOVIMIENTO"] = id;
                 Inserta("admMovimientos", datos);
+                Existencia(id, 1);
                 idDocumento = Convert.ToInt32(d[0]); idMovimiento = id; datosMov = null;
                 return 0;
             });
@@ -442,6 +473,8 @@ namespace HostSdk
                 var f = Fila("SELECT CIDDOCUMENTO FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", idMovimiento);
                 if (idMovimiento == 0 || f == null || Convert.ToInt32(f[0]) != idDocumento) return ErrMovimiento;
                 BorraLigas(idMovimiento);
+                foreach (var m in Consulta("SELECT CIDMOVIMIENTO FROM admMovimientos WHERE CIDMOVIMIENTO = @p0 OR CIDMOVTOOWNER = @p0", idMovimiento))
+                    Existencia(Convert.ToInt32(m[0]), -1);
                 Ejecuta("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = @p0 OR CIDMOVTOOWNER = @p0", idMovimiento);
                 idMovimiento = 0;
                 return 0;

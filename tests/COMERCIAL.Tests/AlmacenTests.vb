@@ -432,7 +432,7 @@ Public Class AlmacenTests
 
     ' Trabajo: FrmAlm07 Entradas por devolución. La orden 9471 (OP registrada en transacciodocto)
     ' consumió 10 de cada materia prima; se buscan sus órdenes, se elige la 9471, se analiza, se
-    ' devuelven 4 de la primera materia prima y Guardar asienta la entrada del concepto 1.
+    ' devuelven 4 de MP001 y 3 de MP002 y Guardar asienta la entrada del concepto 1.
     <Fact>
     Public Sub EntradaPorDevolucionRegresaLaMateriaPrimaAlAlmacen()
         AbreEmpresaDemo()
@@ -445,7 +445,8 @@ Public Class AlmacenTests
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
         Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9471, '', '01/12/2026', 'OP')")
         Dim avisos As New List(Of String)
-        Dim producto As String
+        ' Los renglones de las dos materias primas no tienen un orden fijo: cada uno se busca por su código.
+        Dim fila = Function(grid As DataGridView, columna As String, codigo As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value).Trim = codigo)
         Try
             EnCulturaMx(Sub()
                 ' Como el usuario: la opción M40010 del menú principal abre la forma.
@@ -457,26 +458,25 @@ Public Class AlmacenTests
                     Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
                     Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
-                    producto = CStr(frm.dgvMateriaPrima.Item("codigoMP", 0).Value)
-                    ' Las dos cantidades capturadas (4 y 3) pasan a la distribución.
-                    frm.dgvMateriaPrima.Item("cantidadMP", 0).Value = "4"
-                    frm.dgvMateriaPrima.Item("cantidadMP", 1).Value = "3"
+                    ' Las dos cantidades capturadas (4 de MP001 y 3 de MP002) pasan a la distribución.
+                    fila(frm.dgvMateriaPrima, "codigoMP", "MP001").Cells("cantidadMP").Value = "4"
+                    fila(frm.dgvMateriaPrima, "codigoMP", "MP002").Cells("cantidadMP").Value = "3"
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvDistribucion.RowCount = 2, frm.dgvDistribucion.RowCount & ": " & String.Join(" | ", avisos))
-                    Assert.Equal(4D, CDec(frm.dgvDistribucion.Item("cantidadProMP", 0).Value))
+                    Assert.Equal(4D, CDec(fila(frm.dgvDistribucion, "codigoProMP", "MP001").Cells("cantidadProMP").Value))
                     frm.txtCodConcep.Text = "1"
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
                 End Sub)
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
-                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY M.CIDMOVIMIENTO", ultimo)
+                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY P.CCODIGOPRODUCTO", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
-                Assert.Equal("1|" & producto & "|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                Assert.Equal("1|MP001|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 ' actualizaPlaneacion resta lo devuelto de la salida de cada materia prima.
-                Dim plan = Sql("SELECT CAST(salida_act AS int) FROM planea_produccion WHERE orden=9471 AND seccion=3 ORDER BY ident")
+                Dim plan = Sql("SELECT CAST(salida_act AS int) FROM planea_produccion WHERE orden=9471 AND seccion=3 ORDER BY codigo")
                 Assert.Equal({6, 7}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)
-                Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
-                Assert.Equal("Entrada|" & producto, String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0 ORDER BY M.codprod", transaccion)
+                Assert.Equal("Entrada|MP001", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
             End Sub)
         Finally
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)

@@ -82,6 +82,27 @@ Public Class InicioTests
         End Try
     End Sub
 
+    ' Una empresa nueva recibe de tblActualiza los catálogos que ninguna pantalla de aquí escribe: los
+    ' estados de unidades y operaciones (tipo 30), los de seguimiento (tipo 10) y los tipos de cupón de
+    ' tblEtiqueta; y su creación de tablas deja la tabla tkscaract_valor que Saldo Cero vacía.
+    <Fact>
+    Public Sub UnaEmpresaNuevaTraeLosCatalogosQueNingunaPantallaEscribe()
+        AbreEmpresaDemo()
+        Dim version As Object = Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=666").Rows(0)(0)
+        Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ctipodoc=666")
+        Sql("DELETE FROM tblconceptostk WHERE (ident=1 AND ctipodoc=30) OR (ident=16 AND ctipodoc=10)")
+        Sql("DELETE FROM tblEtiqueta WHERE id=2")
+        Try
+            Call New ClsGeneraTablas().verifica_datos("General")
+            Assert.Equal("ACTIVO", Sql("SELECT descrip FROM tblconceptostk WHERE ident=1 AND ctipodoc=30").Rows(0)(0).ToString.Trim)
+            Assert.Equal("Tesoreria", Sql("SELECT depto FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", "LIBERADO CRÉDITO").Rows(0)(0).ToString.Trim)
+            Assert.Equal("Cupón improductivo", Sql("SELECT descrip FROM tblEtiqueta WHERE id=2 AND tipo=2").Rows(0)(0).ToString.Trim)
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tkscaract_valor").Rows(0)(0)))
+        Finally
+            Sql("UPDATE tblconfiguraciontk SET valor=@p0 WHERE ctipodoc=666", version)
+        End Try
+    End Sub
+
     ' Mensaje muestra el texto también con los tipos fuera de 0 a 3 que le pasan sus llamadores (4, 48, 64, 109…).
     <Fact>
     Public Sub MensajeMuestraElTextoDeCualquierTipo()

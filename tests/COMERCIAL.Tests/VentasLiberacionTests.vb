@@ -60,7 +60,6 @@ Public Class VentasLiberacionTests
         AbreEmpresaDemo()
         ' el pedido espera en Tesorería (estado 15) y Pedidos lo marcó como excedido (CIMPORTEEXTRA1=1)
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
-        SiembraEstado(9301, "LIBERADO CRÉDITO", 10)
         SiembraEstado(9302, "T", 40)
         SiembraPedido(9300, 1, 15)
         Dim avisos As New List(Of String)
@@ -80,8 +79,10 @@ Public Class VentasLiberacionTests
 
         Assert.Empty(avisos.Where(Function(a) Not a.Contains("¿Desea autorizar")))
         Dim seg As DataTable = Sql("SELECT estado, depto FROM seguimiento WHERE cfolio=@p0 AND partida=1", 9300)
-        Assert.Equal(9301, CInt(seg.Rows(0)("estado")))
-        Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=@p1", 9300, 9301).Rows.Count)
+        ' el estado de seguimiento "LIBERADO CRÉDITO" que la empresa trae de tblActualiza
+        Dim liberado As Integer = CInt(Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", "LIBERADO CRÉDITO").Rows(0)(0))
+        Assert.Equal(liberado, CInt(seg.Rows(0)("estado")))
+        Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=@p1", 9300, liberado).Rows.Count)
         Assert.Equal(1, CInt(Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9300).Rows(0)(0)))
         frm.Close()
         BorraPedido(9300)
@@ -94,7 +95,6 @@ Public Class VentasLiberacionTests
     Public Sub TesoreriaLiberaSoloElPedidoElegidoConF3()
         AbreEmpresaDemo()
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
-        SiembraEstado(9301, "LIBERADO CRÉDITO", 10)
         SiembraEstado(9302, "T", 40)
         SiembraPedido(9303, 1, 15)
         SiembraPedido(9304, 1, 15)

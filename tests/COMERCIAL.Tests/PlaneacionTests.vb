@@ -511,8 +511,6 @@ Public Class PlaneacionTests
         Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")(0)(0))
         ' liberada a producción (estado 21 del catálogo de seguimiento): la búsqueda F3 de folios la lista
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9700, 21, 'OP', '')")
-        Dim estado21 As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident=21 AND ctipodoc=10").Rows.Count = 0
-        If estado21 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (21, 'EN PRODUCCION', 'EN PRODUCCION', 10)")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmPln03
@@ -546,7 +544,6 @@ Public Class PlaneacionTests
         End Using
                     End Sub)
         BorraPizarron()
-        If estado21 Then Sql("DELETE FROM tblconceptostk WHERE ident=21 AND ctipodoc=10")
     End Sub
 
     Private Shared Sub BorraPizarron()

@@ -176,8 +176,8 @@ Public Class PlaneacionTests
         BorraOrden(9104)
     End Sub
 
-    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1 (búsquedas F3),
-    ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar.
+    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 25.5 en el almacén 1 (búsquedas F3),
+    ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar y Salir la cierra.
     <Fact>
     Public Sub OrdenDeProduccionManualDivididaSeGuarda()
         AbreEmpresaDemo()
@@ -190,6 +190,7 @@ Public Class PlaneacionTests
         If valida44 Then Sql("INSERT INTO tblconfiguraciontk (ident, ctipodoc, validar, valor) VALUES (44, 102, 0, 0)")
         Dim estructura As Boolean = Sql("SELECT codigo FROM estruc_producto WHERE idprodu01=1 AND padre='0'").Rows.Count = 0
         If estructura Then Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E-PT001', 'PT001-HIJOS', 1, 77, 'ENS', 0, 1, '1', 2, 'ENSAMBLE', 1)")
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmPln06
@@ -210,28 +211,40 @@ Public Class PlaneacionTests
                 End Using
                 Assert.Equal(celda.Item2, CStr(grid(celda.Item1, 0).Value))
             Next
+            ' la cantidad se teclea en la celda; cada tecla pasa por la validación de la rejilla
             Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(3, 0))
-            grid(3, 0).Value = "10.00"
+            Dim tecleado As String = ""
+            For Each c As Char In "25.5"
+                Dim tecla As New KeyPressEventArgs(c)
+                Llama(frm, "Valid", grid, tecla)
+                If Not tecla.Handled Then tecleado &= c
+            Next
+            grid(3, 0).Value = tecleado
             Llama(frm, "DgvPedidos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
+            Assert.Equal("25.50", grid(3, 0).Value)
             Llama(frm, "btnDivProd_Click", frm, EventArgs.Empty)
             CType(Campo(frm, "rdbDivOrd"), RadioButton).Checked = True
             CType(Campo(frm, "txtDivPart"), TextBox).Text = "2"
             Llama(frm, "btnAcepDiv_Click", frm, EventArgs.Empty)
             Llama(frm, "ToolStripButton9_Click", frm, EventArgs.Empty)
             Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-            Assert.Equal({"Transacción realizada con éxito"}, avisos)
             Assert.Equal(2, grid.RowCount)
             Assert.Equal("PT001", grid(0, 1).Value)
             Assert.NotEqual("", CStr(grid(7, 1).Value))
+            ' recién guardada, Salir cierra sin preguntar
+            Llama(frm, "TsbSalir_Click", frm, EventArgs.Empty)
+            Assert.Equal({"Transacción realizada con éxito"}, avisos)
+            Assert.True(frm.IsDisposed)
         End Using
                     End Sub)
         Dim movs As DataTable = Sql("SELECT m.codprod, m.unidades, m.consec FROM transacciomovi m INNER JOIN transacciodocto d ON m.iddocto=d.iddocto WHERE d.concep='OP' AND d.folio=9500 ORDER BY m.consec")
         Assert.Equal(2, movs.Rows.Count)
-        Assert.Equal(5D, CDec(movs.Rows(1)(1)))
+        Assert.Equal(12.75D, CDec(movs.Rows(1)(1)))
         Assert.Equal(2, Sql("SELECT partida FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP' AND estado=20").Rows.Count)
         If diasCapacidad Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=14")
         If valida44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
         If estructura Then Sql("DELETE FROM estruc_producto WHERE idprodu01=1 AND codigo='E-PT001'")
+        OdbConnection.iDecimalesUnidades = 0
         Sql("DELETE FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP'")
         Sql("DELETE FROM seguimientolog WHERE cfolio=9500 AND tipodoc='OP'")
         BorraOrden(9500)
@@ -323,8 +336,9 @@ Public Class PlaneacionTests
         Sql("DELETE FROM seguimiento WHERE cfolio IN (9628, 9629)")
     End Sub
 
-    ' Trabajo: pedidos agrupados (FRMPLN04), camino SQL: Nuevo, marcar los pedidos 9630 (3 piezas de
-    ' PT001) y 9631 (4), Agrupar: una partida de 7 con los dos clientes; Guardar crea el pedido agrupado.
+    ' Trabajo: pedidos agrupados (FRMPLN04), camino SQL: Nuevo, marcar los pedidos 9630 (3.5 piezas de
+    ' PT001) y 9631 (4.25), Agrupar: una partida de 7.75 con los dos clientes, su fecha elegida en el calendario
+    ' de la celda; Guardar crea el pedido agrupado.
     <Fact>
     Public Sub PedidosAgrupadosJuntaLosPedidosDelMismoProducto()
         AbreEmpresaDemo()
@@ -343,10 +357,11 @@ Public Class PlaneacionTests
         Sql("INSERT INTO admAlmacenes (CIDALMACEN, CCODIGOALMACEN, CNOMBREALMACEN) VALUES (9632, '(Ninguno)', '(Ninguno)')")
         For Each folio As Integer In {9630, 9631}
             Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
-            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, folio - 9627)
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, If(folio = 9630, 3.5, 4.25))
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 20, 'P', '')", folio)
         Next
         Dim avisos As New List(Of String)
+        Dim fecha As Date
         Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN04
             frm.Show()
             Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker)
@@ -364,8 +379,15 @@ Public Class PlaneacionTests
             Dim agrupado As DataGridView = CType(Campo(frm, "dgvDetallesNP"), DataGridView)
             Assert.Equal(1, agrupado.Rows.Count)
             Assert.Equal("PT001", agrupado.Rows(0).Cells(2).Value)
-            Assert.Equal("7", agrupado.Rows(0).Cells(4).Value.ToString)
-            Assert.Equal("CLIENTE 9630(3) / CLIENTE 9631(4)", agrupado.Rows(0).Cells(5).Value)
+            Assert.Equal("7.75", agrupado.Rows(0).Cells(4).Value.ToString)
+            Assert.Equal("CLIENTE 9630(3.5) / CLIENTE 9631(4.25)", agrupado.Rows(0).Cells(5).Value)
+            ' la fecha de la partida se elige en el calendario de su celda
+            fecha = CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value.Date.AddDays(-2)
+            agrupado.CurrentCell = agrupado.Rows(0).Cells("Fecha")
+            agrupado.BeginEdit(True)
+            CType(agrupado.EditingControl, DateTimePicker).Value = fecha
+            agrupado.EndEdit()
+            Assert.Equal(fecha, CDate(agrupado.Rows(0).Cells("Fecha").Value).Date)
             ' Guardar: el pedido agrupado va al sistema anfitrión por su SDK y la agrupación a TBL00005tk y seguimiento.
             Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso CType(Campo(frm, "tsbAceptar"), ToolStripButton).Enabled)
@@ -378,8 +400,9 @@ Public Class PlaneacionTests
         Dim destino As Object = agrupacion.Rows(0)(1)
         Assert.Equal(destino, agrupacion.Rows(1)(1))
         Assert.Equal(agrupacion.Rows(0)(2), agrupacion.Rows(1)(2))
-        Dim movimiento As DataRow = Sql("SELECT CIDPRODUCTO, CUNIDADES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", agrupacion.Rows(0)(2)).Rows(0)
-        Assert.Equal({1D, 7D}, {CDec(movimiento(0)), CDec(movimiento(1))})
+        Dim movimiento As DataRow = Sql("SELECT CIDPRODUCTO, CUNIDADES, CFECHAEXTRA FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", agrupacion.Rows(0)(2)).Rows(0)
+        Assert.Equal({1D, 7.75D}, {CDec(movimiento(0)), CDec(movimiento(1))})
+        Assert.Equal(fecha, CDate(movimiento(2)))
         Dim folioAgrupado As Object = Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", destino)(0)(0)
         Assert.Equal(1, Sql("SELECT cfolio FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado).Rows.Count)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado)
@@ -469,8 +492,9 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: pizarrón electrónico (FrmPln03) con el ciclo "P9700" (lunes a viernes, 3 turnos) y la
-    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga y pinta sus seis
-    ' turnos, y Agregar y Quitar alargan y acortan la orden un turno (su fin se recalcula desde su inicio).
+    ' orden 9700 en la máquina MQ97 (48 horas desde el lunes, turno 1): el tablero carga; la orden, elegida con F3
+    ' como folio inicial y final, se ve en sus cajas; Aceptar pinta sus seis turnos, y Agregar y Quitar alargan
+    ' y acortan la orden un turno (su fin se recalcula desde su inicio).
     <Fact>
     Public Sub PizarronAlargaYAcortaLaOrdenUnTurno()
         AbreEmpresaDemo()
@@ -485,6 +509,8 @@ Public Class PlaneacionTests
         Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, proceso, maquina, molde, finicial, tinicial, ffinal, tfinal, turno_ex, bnolaboral, producir, pxhora, durhoras, cancel_vir, bcierrecos, ent_prod) " &
             "VALUES ('0', 'PT001', 1, 1, 9700, '', 'OP', '', 'S1', 'PR97', 'MQ97', 'MD97', '07/01/2030', 1, '08/01/2030', 3, 0, 0, 100, 10, 48, 0, 0, 0)")
         Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")(0)(0))
+        ' liberada a producción (estado 21 del catálogo de seguimiento): la búsqueda F3 de folios la lista
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9700, 21, 'OP', '')")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmPln03
@@ -495,7 +521,16 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             CType(Campo(frm, "CmbTurno"), ComboBox).SelectedValue = idturno
             CType(Campo(frm, "dtpMapa"), DateTimePicker).Value = New Date(2030, 1, 7)
-            Llama(frm, "iniciaProceso")
+            ' los folios inicial y final se eligen con F3 y se ven en sus cajas; Aceptar redibuja el tablero
+            For Each folio In {Tuple.Create("btnFolioIni_Click", "txtFolioIni"), Tuple.Create("btnFolioFin_Click", "txtFolioFin")}
+                Using b As Timer = EligeEnBusqueda("9700->OP", avisos)
+                    Llama(frm, folio.Item1, frm, EventArgs.Empty)
+                End Using
+                Dim caja As TextBox = CType(Campo(frm, folio.Item2), TextBox)
+                Assert.Equal("9700->OP", caja.Text)
+                Assert.Same(caja, caja.Parent.GetChildAtPoint(caja.Location + New System.Drawing.Size(caja.Width \ 2, caja.Height \ 2)))
+            Next
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
             Dim fila As DataGridViewRow = mapa.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "MQ97")
             Dim colores As System.Drawing.Color() = {CType(Campo(frm, "Panel6"), Panel).BackColor, CType(Campo(frm, "Panel11"), Panel).BackColor}
             Assert.Equal(6, fila.Cells.Cast(Of DataGridViewCell).Count(Function(c) colores.Contains(c.Style.BackColor)))
@@ -512,6 +547,7 @@ Public Class PlaneacionTests
     End Sub
 
     Private Shared Sub BorraPizarron()
+        Sql("DELETE FROM seguimiento WHERE cfolio=9700 AND tipodoc='OP'")
         Sql("DELETE FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")
         Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio=9700")
         Sql("DELETE FROM tblturnos WHERE nombregrup='P9700'")

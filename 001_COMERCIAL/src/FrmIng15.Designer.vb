@@ -103,7 +103,7 @@ Partial Class FrmIng15
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.lblMensajes)
-        Me.pnlMsg.Location = New System.Drawing.Point(1343, 50)
+        Me.pnlMsg.Location = New System.Drawing.Point(169, 546)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(994, 34)
         Me.pnlMsg.TabIndex = 1182
@@ -175,12 +175,12 @@ Partial Class FrmIng15
         Me.dgvProdPadres.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.dgvProdPadres.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvProdPadres.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.codigo, Me.nombre})
-        Me.dgvProdPadres.Location = New System.Drawing.Point(169, 95)
+        Me.dgvProdPadres.Location = New System.Drawing.Point(169, 140)
         Me.dgvProdPadres.Name = "dgvProdPadres"
         Me.dgvProdPadres.ReadOnly = True
         Me.dgvProdPadres.RowHeadersVisible = False
         Me.dgvProdPadres.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.dgvProdPadres.Size = New System.Drawing.Size(659, 478)
+        Me.dgvProdPadres.Size = New System.Drawing.Size(659, 400)
         Me.dgvProdPadres.StandardTab = True
         Me.dgvProdPadres.TabIndex = 1186
         '
@@ -239,7 +239,7 @@ Partial Class FrmIng15
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.cmbEstructura)
         Me.Panel1.Controls.Add(Me.cmbProduccion)
-        Me.Panel1.Location = New System.Drawing.Point(212, 49)
+        Me.Panel1.Location = New System.Drawing.Point(169, 40)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(778, 78)
         Me.Panel1.TabIndex = 1187
@@ -250,7 +250,7 @@ Partial Class FrmIng15
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(168, 69)
+        Me.Label3.Location = New System.Drawing.Point(168, 124)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(132, 13)
         Me.Label3.TabIndex = 0

@@ -196,6 +196,8 @@ Public Class IngenieriaTests
         If Sql("SELECT clave FROM procesos").Rows.Count = 0 Then Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('INY', 'INYECCION', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Dim proceso As Object = Nothing, propiedad As Object = Nothing
         Dim avisos As New List(Of String)
+        ' Si algo falla antes de guardar, la forma pregunta si sale sin guardar: se le contesta que sí.
+        Using Comun.ContestaSi(New List(Of String))
         EnLaOpcion(Of FrmIng03)("M50002", avisos, Sub(frm)
             AssertVisibles(frm.CmbPropiedad, frm.txtTiempo)
             Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
@@ -210,6 +212,7 @@ Public Class IngenieriaTests
             Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         End Sub)
+        End Using
         Dim dt As DataTable = Sql("SELECT nombre, n_cav, codigo_m, proceso, tcambiom, propiedad FROM moldes WHERE cve_molde = @p0", "OPT1")
         Assert.Equal("OPERACION PRUEBA", dt.Rows(0)("nombre").ToString.Trim)
         Assert.Equal(4, CInt(dt.Rows(0)("n_cav")))

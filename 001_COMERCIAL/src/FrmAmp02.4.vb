@@ -129,15 +129,15 @@ Partial Public Class FrmAmp02
             Dim idBMP As String = ""
 
             If dgvMezclas.Rows.Count > 0 Then
-                codigoMP = Trim(dgvMP.SelectedCells.Item(dgvMP.Columns.Item("codigoMP").Index).Value)
-                codMz = Trim(dgvMezclas.SelectedCells.Item(dgvMezclas.Columns.Item("IDPRODU01").Index).Value)
-                idPMP = Trim(dgvMP.SelectedCells.Item(dgvMP.Columns.Item("IDPRODU01").Index).Value)
-                idBMP = Trim(dgvMP.SelectedCells.Item(dgvMP.Columns.Item("IDPRODU01B").Index).Value)
+                codigoMP = Trim(dgvMP.CurrentRow.Cells("codigoMP").Value)
+                codMz = Trim(dgvMezclas.CurrentRow.Cells("IDPRODU01").Value)
+                idPMP = Trim(dgvMP.CurrentRow.Cells("IDPRODU01").Value)
+                idBMP = Trim(dgvMP.CurrentRow.Cells("IDPRODU01B").Value)
             Else
-                codigoMP = Trim(dgvMP.SelectedCells.Item(dgvMP.Columns.Item("codigoMP").Index).Value)
+                codigoMP = Trim(dgvMP.CurrentRow.Cells("codigoMP").Value)
                 codMz = Trim(dgvComponentes.Item(dgvComponentes.Columns.Item("IDPRODU01").Index, dgvComponentes.CurrentRow.Index).Value)
-                idPMP = Trim(dgvMP.SelectedCells.Item(dgvMP.Columns.Item("IDPRODU01").Index).Value)
-                idBMP = Trim(dgvMP.SelectedCells.Item(dgvMP.Columns.Item("IDPRODU01B").Index).Value)
+                idPMP = Trim(dgvMP.CurrentRow.Cells("IDPRODU01").Value)
+                idBMP = Trim(dgvMP.CurrentRow.Cells("IDPRODU01B").Value)
             End If
             Dim ds As New DataSet
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -145,6 +145,7 @@ Partial Public Class FrmAmp02
             Else
                 ds = Me.ICLSDevuelveDts.DevuelveDTS("DISTINCT M5.CCODIGOPRODUCTO as codigoMPS, M5.CNOMBREPRODUCTO as nombreMPS, M5.CIDPRODUCTO as CIDPRODU01", "admProductos M5 INNER JOIN CAT_SUSTITUTOS CS ON ( CS.CIDPRODU02 = " & idPMP & ") OR (CS.CIDPRODU01 = " & codMz & " AND CS.CIDPRODU02 = " & idBMP & ")", "WHERE M5.CIDPRODUCTO = CS.CIDPRODU03 OR M5.CIDPRODUCTO = CS.CIDPRODU02", 0)
             End If
+            dgvMPS.DataSource = Nothing
             bsMPS.DataSource = ds.Tables(0)
 
             dgvMPS.DataSource = bsMPS

@@ -102,9 +102,9 @@ Partial Public Class FrmAmp02
                 Dim cIDENTentrante As String = ""
                 Dim cidproduEntrante As String = ""
 
-                cIDENTsaliente = Trim(dgvMP.SelectedCells(dgvMP.Columns.Item("IDENT").Index).Value)
-                sidproduSaliente = Trim(dgvMP.SelectedCells(dgvMP.Columns.Item("IDPRODU01").Index).Value)
-                cIDENTentrante = Trim(dgvMP.SelectedCells(dgvMP.Columns.Item("IDPRODU01B").Index).Value)
+                cIDENTsaliente = Trim(dgvMP.CurrentRow.Cells("IDENT").Value)
+                sidproduSaliente = Trim(dgvMP.CurrentRow.Cells("IDPRODU01").Value)
+                cIDENTentrante = Trim(dgvMP.CurrentRow.Cells("IDPRODU01B").Value)
 
                 ' A zero outgoing ident or a zero IDPRODU01B value stops the swap and sets an
                 ' error message instead of a result code.
@@ -114,9 +114,9 @@ Partial Public Class FrmAmp02
                 End If
 
                 If (dgvMPS.Rows.Count > 0) Then
-                    Dim ccodigoEntrante As String = Trim(dgvMPS.SelectedCells(dgvMPS.Columns.Item("codigoMPS").Index).Value)
-                    Dim cnombreEntrante As String = Trim(dgvMPS.SelectedCells(dgvMPS.Columns.Item("nombreMPS").Index).Value)
-                    Dim cidproduEntrante02 As String = Trim(dgvMPS.SelectedCells(dgvMPS.Columns.Item("CIDPRODU01").Index).Value)
+                    Dim ccodigoEntrante As String = Trim(dgvMPS.CurrentRow.Cells("codigoMPS").Value)
+                    Dim cnombreEntrante As String = Trim(dgvMPS.CurrentRow.Cells("nombreMPS").Value)
+                    Dim cidproduEntrante02 As String = Trim(dgvMPS.CurrentRow.Cells("CIDPRODU01").Value)
 
                     ' Picking the same product as the one being replaced is rejected, so no update
                     ' is written.

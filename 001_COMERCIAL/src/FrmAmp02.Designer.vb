@@ -386,7 +386,7 @@ Partial Class FrmAmp02
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.lblMensajes)
-        Me.pnlMsg.Location = New System.Drawing.Point(2, 33)
+        Me.pnlMsg.Location = New System.Drawing.Point(2, 263)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(395, 21)
         Me.pnlMsg.TabIndex = 26
@@ -395,7 +395,7 @@ Partial Class FrmAmp02
         '
         Me.picMensajes.BackColor = System.Drawing.Color.Transparent
         Me.picMensajes.Image = My.Resources.Resources.Info
-        Me.picMensajes.Location = New System.Drawing.Point(192, 9)
+        Me.picMensajes.Location = New System.Drawing.Point(2, 2)
         Me.picMensajes.Name = "picMensajes"
         Me.picMensajes.Size = New System.Drawing.Size(20, 18)
         Me.picMensajes.TabIndex = 7
@@ -407,7 +407,7 @@ Partial Class FrmAmp02
         Me.lblMensajes.BackColor = System.Drawing.Color.Transparent
         Me.lblMensajes.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMensajes.ForeColor = System.Drawing.Color.FromArgb(CType(CType(38, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.lblMensajes.Location = New System.Drawing.Point(209, 3)
+        Me.lblMensajes.Location = New System.Drawing.Point(24, 3)
         Me.lblMensajes.Name = "lblMensajes"
         Me.lblMensajes.Size = New System.Drawing.Size(15, 15)
         Me.lblMensajes.TabIndex = 9

@@ -218,53 +218,61 @@ Public Class AlmacenTests
         Sql("DELETE FROM estruc_producto WHERE codigo = 'MZ-MP002' OR padre = 'MZ-MP002'")
     End Sub
 
-    ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y una materia prima que
-    ' tiene sustituto en cat_sustitutos; su clave lleva el tipo de documento de la orden (OP).
+    ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y dos materias primas: MP001
+    ' tiene por sustitutos MP002 y MP9402, MP002 tiene a MP001 (cat_sustitutos); su clave lleva el tipo
+    ' de documento de la orden (OP).
     Private Shared Sub SiembraOrdenSustitucion(orden As Integer)
         BorraOrdenSustitucion(orden)
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
-        For Each renglon In {New Object() {"0", "PT001", 1, 1, "PRODUCTO TERMINADO UNO"}, New Object() {"PT001", "MP001", 2, 3, "MATERIA PRIMA UNO"}}
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, "PRODUCTO TERMINADO UNO"}, New Object() {"PT001", "MP001", 2, 3, "MATERIA PRIMA UNO"}, New Object() {"PT001", "MP002", 3, 3, "MATERIA PRIMA DOS"}}
             Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cnombrep01, cantidad, reservado, salida_act, bcierrecos) " &
                 "VALUES (@p0, 'OP01-000000001', 'OP', '', @p1, @p2, @p3, @p3, @p4, 1, @p5, 5, 0, 0, 0)", orden, renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
         Next
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden)
-        Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 2, 3, 1)")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9402, 'MP9402', 'MATERIA PRIMA SUSTITUTA')")
+        Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 2, 3, 1), (1, 2, 9402, 1), (1, 3, 2, 1)")
     End Sub
 
     Private Shared Sub BorraOrdenSustitucion(orden As Integer)
         Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='OP'", orden)
-        Sql("DELETE FROM cat_sustitutos WHERE cidprodu01=1 AND cidprodu02=2 AND cidprodu03=3")
+        Sql("DELETE FROM cat_sustitutos WHERE cidprodu01=1 AND cidprodu02 IN (2, 3) AND cidprodu03 IN (2, 3, 9402)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9402")
     End Sub
 
-    ' Trabajo: FrmAmp02 Sustituir. La orden se carga por su clave, la materia prima de la orden
-    ' muestra su sustituto y al sustituir planea_produccion queda con el producto nuevo.
+    ' Trabajo: FrmAmp02 Sustituir, desde el menú. La orden se carga por su clave; cada materia prima que
+    ' se elige lista sus sustitutos; al sustituir MP001 por MP9402 planea_produccion queda con el producto
+    ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos.
     <Fact>
     Public Sub SustitucionDeMateriaPrimaCambiaElProductoDeLaOrden()
         AbreEmpresaDemo()
         SiembraOrdenSustitucion(9402)
         Dim avisos As New List(Of String)
-        Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp02
-            frm.Show()
-            frm.txtCProduccion.Text = "9402OP01-000000001->OP"
-            Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
-            Assert.Empty(avisos)
-            Assert.Equal("MP001", frm.dgvMP.Rows(0).Cells("codigoMP").Value)
-            Dim sustituto As DataGridViewRow = frm.dgvMPS.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("codigoMPS").Value) = "MP002")
-            frm.dgvMPS.CurrentCell = sustituto.Cells("codigoMPS")
-            frm.tstSustituir.PerformClick()
-            Dim limite As Date = Now.AddSeconds(20)
-            While (frm.BackgroundWorker2.IsBusy OrElse frm.lblMensajes.Text.StartsWith("Espere")) AndAlso Now < limite
-                Application.DoEvents()
-            End While
-            Assert.Empty(avisos)
-            ' RunWorkerCompleted vuelve a cargar la materia prima de la orden.
-            Assert.Equal("MP002", frm.dgvMP.Rows(0).Cells("codigoMP").Value)
-        End Using
-        Dim dt = Sql("SELECT idprodu01, cnombrep01 FROM planea_produccion WHERE orden=@p0 AND seccion=3", 9402)
-        Assert.Equal(3D, CDec(dt.Rows(0)(0)))
-        Assert.Equal("MATERIA PRIMA DOS", dt.Rows(0)(1).ToString.Trim)
-        BorraOrdenSustitucion(9402)
+        Dim elige = Sub(grid As DataGridView, columna As String, codigo As String) grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value).Trim = codigo).Cells(columna)
+        Dim codigos = Function(grid As DataGridView, columna As String) String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value).Trim).OrderBy(Function(c) c))
+        Try
+            EnLaOpcion(Of COMERCIAL.FrmAmp02)("M40004", avisos, Sub(frm)
+                frm.txtCProduccion.Text = "9402OP01-000000001->OP"
+                Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                elige(frm.dgvMP, "codigoMP", "MP002")
+                Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
+                elige(frm.dgvMP, "codigoMP", "MP001")
+                Assert.Equal("MP001,MP002,MP9402", codigos(frm.dgvMPS, "codigoMPS"))
+                elige(frm.dgvMPS, "codigoMPS", "MP9402")
+                frm.tstSustituir.PerformClick()
+                Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso Not frm.lblMensajes.Text.StartsWith("Espere"))
+                Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
+                ' RunWorkerCompleted vuelve a cargar la materia prima de la orden.
+                Assert.Equal("MP002,MP9402", codigos(frm.dgvMP, "codigoMP"))
+                elige(frm.dgvMP, "codigoMP", "MP002")
+                Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
+                Assert.Empty(avisos)
+            End Sub)
+            Dim dt = Sql("SELECT codigo, idprodu01, cnombrep01 FROM planea_produccion WHERE orden=@p0 AND seccion=3 ORDER BY codigo", 9402)
+            Assert.Equal({"MP001|9402|MATERIA PRIMA SUSTITUTA", "MP002|3|MATERIA PRIMA DOS"}, dt.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+        Finally
+            BorraOrdenSustitucion(9402)
+        End Try
     End Sub
 
     ' Orden 9440 (folio vacío, "9440->OP"): producto terminado PT001 (5, proceso P94) y su materia

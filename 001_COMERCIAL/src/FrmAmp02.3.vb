@@ -24,7 +24,9 @@ Partial Public Class FrmAmp02
     End Sub
 
     Private Sub tstSalir_Click(sender As Object, e As EventArgs) Handles tstSalir.Click
-
+        ' Empties the grids first: under Mono, disposing a grid with a selected row raises its
+        ' SelectionChanged, which would reload the other grids while they are being disposed.
+        txtCProduccion.Text = ""
         BackgroundWorker1.Dispose()
         BackgroundWorker2.Dispose()
         Me.Dispose()

@@ -629,7 +629,7 @@ Partial Class FrmAmp04
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1094, 711)
+        Me.ClientSize = New System.Drawing.Size(1094, 760)
         Me.Controls.Add(Me.txtIdent)
         Me.Controls.Add(Me.txtPadre)
         Me.Controls.Add(Me.txtCodigo)

@@ -166,44 +166,52 @@ Public Class AlmacenTests
         End Try
     End Sub
 
-    ' Trabajo: FrmAmp03 Sustituir. La mezcla MZ9405 de la orden tiene por sustituta MP002 (cat_sustitutos,
-    ' factor 1) con su estructura óptima de dos materias primas: al sustituir, la mezcla vieja y su hijo
-    ' salen de planea_produccion y entran la mezcla nueva (cantidad 5 + merma 5 %) y sus hijos.
+    ' Trabajo: FrmAmp03 Sustituir, desde el menú. La mezcla MZ9405 (unidad 1) de la orden tiene por
+    ' sustitutas MZ9406 y MZ9407 (cat_sustitutos, factor 1), cada una con su estructura óptima en kilos
+    ' (unidad 2): al sustituir, la mezcla vieja y su hijo salen de planea_produccion y entran la mezcla
+    ' nueva (cantidad 5 + merma 5 %, sección 4 y la unidad de su estructura) y sus hijos; la orden la
+    ' muestra como su mezcla y se puede volver a sustituir.
     <Fact>
     Public Sub SustitucionDeMezclasCambiaLaMezclaDeLaOrden()
         AbreEmpresaDemo()
         Dim avisos As New List(Of String)
+        Dim plan = Function() Sql("SELECT padre, codigo, idprodu01, seccion, unidad, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY ident").Rows.Cast(Of DataRow).
+                       Select(Function(f) String.Join(" ", f.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), CStr(v).Trim)))).ToArray
+        Dim sustituye = Sub(frm As COMERCIAL.FrmAmp03, codigo As String)
+                            Dim sustituta = frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("codigoMzS").Value).Trim = codigo)
+                            frm.dgvMezclasS.CurrentCell = sustituta.Cells("codigoMzS")
+                            sustituta.Selected = True
+                            frm.tstSustituir.PerformClick()
+                            Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso frm.tstSustituir.Enabled)
+                            Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
+                            Assert.Equal(codigo, CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
+                        End Sub
         Try
             BorraOrdenMezcla()
             For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9405", 9405, 4}, New Object() {"MZ9405", "MP002", 3, 3}}
-                Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
-                    "VALUES (9405, 'OP01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026-12-01', '2026-12-02')", renglon(0), renglon(1), renglon(2), renglon(3))
+                Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
+                    "VALUES (9405, 'OP01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, '1', 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026/12/01', '2026/12/02')", renglon(0), renglon(1), renglon(2), renglon(3))
             Next
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9405, 21, 'OP', '')")
             ' La mezcla con su fecha (CFECCOSEX1), que el anfitrión siempre llena.
-            Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CFECCOSEX1) VALUES (9405, 'MZ9405', 'MEZCLA UNO', '20261231')")
+            Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CFECCOSEX1) VALUES (9405, 'MZ9405', 'MEZCLA UNO', '20261231'), (9406, 'MZ9406', 'MEZCLA DOS', '20261231'), (9407, 'MZ9407', 'MEZCLA TRES', '20261231')")
             Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('SMZ', 'SUSTITUCION DE MEZCLA', 0.05)")
-            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 9405, 3, 1)")
-            For Each renglon In {New Object() {"0", "MZ-MP002", 3, 1, 1}, New Object() {"MZ-MP002", "MP001", 2, 3, 0.6}, New Object() {"MZ-MP002", "MP002", 3, 3, 0.4}}
+            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 9405, 9406, 1), (1, 9405, 9407, 1)")
+            For Each renglon In {New Object() {"0", "MZ-9406", 9406, 1, 1}, New Object() {"MZ-9406", "MP001", 2, 3, 0.6}, New Object() {"MZ-9406", "MP002", 3, 3, 0.4},
+                                 New Object() {"0", "MZ-9407", 9407, 1, 1}, New Object() {"MZ-9407", "MP001", 2, 3, 0.8}, New Object() {"MZ-9407", "MP002", 3, 3, 0.2}}
                 Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) " &
-                    "VALUES (@p0, @p1, @p1, @p2, 0, @p1, 0, 0, @p3, '1', @p4, 'SMZ', 1, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
+                    "VALUES (@p0, @p1, @p1, @p2, 0, @p1, 0, 0, @p3, '2', @p4, 'SMZ', 1, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
             Next
-            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
-                frm.Show()
+            EnLaOpcion(Of COMERCIAL.FrmAmp03)("M40006", avisos, Sub(frm)
                 Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
                 frm.txtCProduccion.Text = "9405OP01-000000001->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
-                Dim sustituta = frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("codigoMzS").Value).Trim = "MP002")
-                frm.dgvMezclasS.CurrentCell = sustituta.Cells("codigoMzS")
-                sustituta.Selected = True
-                frm.tstSustituir.PerformClick()
-                Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso frm.tstSustituir.Enabled)
-                Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
-            End Using
+                sustituye(frm, "MZ9406")
+                Assert.Equal({"0 PT001 1 1 1 5", "PT001 MZ-9406 9406 4 2 5.25", "MZ-9406 MP001 2 3 2 3.15", "MZ-9406 MP002 3 3 2 2.1"}, plan())
+                sustituye(frm, "MZ9407")
+            End Sub)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Dim dt = Sql("SELECT padre, codigo, idprodu01, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY ident")
-            Assert.Equal({"0 PT001 1 5", "PT001 MZ-MP002 3 5.25", "MZ-MP002 MP001 2 3.15", "MZ-MP002 MP002 3 2.1"},
-                         dt.Rows.Cast(Of DataRow).Select(Function(f) CStr(f(0)).Trim & " " & CStr(f(1)).Trim & " " & CDec(f(2)) & " " & CDec(f(3)).ToString("0.##", Globalization.CultureInfo.InvariantCulture)).ToArray)
+            Assert.Equal({"0 PT001 1 1 1 5", "PT001 MZ-9407 9407 4 2 5.25", "MZ-9407 MP001 2 3 2 4.2", "MZ-9407 MP002 3 3 2 1.05"}, plan())
         Finally
             BorraOrdenMezcla()
         End Try
@@ -212,10 +220,10 @@ Public Class AlmacenTests
     Private Shared Sub BorraOrdenMezcla()
         Sql("DELETE FROM planea_produccion WHERE orden = 9405")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9405")
-        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9405")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9405, 9406, 9407)")
         Sql("DELETE FROM procesos WHERE clave = 'SMZ'")
         Sql("DELETE FROM cat_sustitutos WHERE cidprodu02 = 9405")
-        Sql("DELETE FROM estruc_producto WHERE codigo = 'MZ-MP002' OR padre = 'MZ-MP002'")
+        Sql("DELETE FROM estruc_producto WHERE codigo IN ('MZ-9406', 'MZ-9407') OR padre IN ('MZ-9406', 'MZ-9407')")
     End Sub
 
     ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y dos materias primas: MP001

@@ -278,7 +278,7 @@ Public Class FrmAmp05
     Function bBuscar(ByRef sCodProd As String) As Byte
         bBuscar = 0
         For i As Integer = 0 To DgvPedidos.Rows.Count - 1
-            If sCodProd = DgvPedidos.Item(Me.Ccodigo.Index, i).Value Then
+            If i <> DgvPedidos.CurrentRow.Index AndAlso sCodProd = DgvPedidos.Item(Me.Ccodigo.Index, i).Value Then
                 bBuscar = 1
 
                 Exit Function

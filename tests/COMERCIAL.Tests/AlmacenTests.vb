@@ -59,32 +59,41 @@ Public Class AlmacenTests
             Assert.Equal("Salida", OdbConnection.tipoMovimiento)
         End Using
     End Sub
-    ' FrmAmp05 Guardar: los sustitutos capturados para el producto quedan en sustitucionmulti y el
-    ' grid se vuelve a llenar con su idmulti.
+    ' Trabajo: FrmAmp05 Sustitutos múltiples, desde el menú. F3 elige el producto PT001; cada código que
+    ' se escribe en la celda llena su renglón al terminar la edición y abre otro, uno repetido se rechaza
+    ' con su aviso, y Guardar deja los sustitutos en sustitucionmulti y vuelve a llenar el grid con su idmulti.
     <Fact>
     Public Sub SustitutosMultiplesSeGuardanEnSustitucionmulti()
         AbreEmpresaDemo()
         Sql("DELETE FROM sustitucionmulti WHERE idprodp = @p0", 1)
-        Using frm As New COMERCIAL.FrmAmp05
-            frm.Show()
-            ' F3 elige el producto y deja el primer renglón para capturar.
-            Dim avisos As New List(Of String)
-            Using EligeEnBusqueda("PT001", avisos)
-                Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
-            End Using
-            Assert.True(frm.DgvPedidos.RowCount = 1, String.Join(" | ", avisos))
-            frm.DgvPedidos.Rows.Clear()
-            frm.DgvPedidos.Rows.Add("MP001", "MATERIA PRIMA UNO", "2", "")
-            frm.DgvPedidos.Rows.Add("MP002", "MATERIA PRIMA DOS", "3", "")
-            frm.DgvPedidos.Rows.Add()
-            Llama(frm, "tsbGuardar_Click", Nothing, EventArgs.Empty)
-            Assert.Equal("La transacción se realizo de forma correcta", frm.LblInfo.Text)
-            Dim dt = Sql("SELECT idprodh, idmulti FROM sustitucionmulti WHERE idprodp = @p0 ORDER BY idprodh", 1)
-            Assert.Equal({2D, 3D}, dt.Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray)
-            Assert.Equal(3, frm.DgvPedidos.Rows.Count)
-            Assert.Equal(dt.Rows(0)(1).ToString, frm.DgvPedidos.Item(3, 0).Value)
-            frm.txtCodigoP.Text = ""
-        End Using
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of COMERCIAL.FrmAmp05)("M40007", avisos, Sub(frm)
+                Using EligeEnBusqueda("PT001", avisos)
+                    Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(frm.DgvPedidos.RowCount = 1, String.Join(" | ", avisos))
+                For Each codigo In {"MP001", "MP001", "MP002"}
+                    Dim renglon As Integer = frm.DgvPedidos.RowCount - 1
+                    frm.DgvPedidos.CurrentCell = frm.DgvPedidos.Item(0, renglon)
+                    Llama(frm, "DgvPedidos_CellClick", frm.DgvPedidos, New DataGridViewCellEventArgs(0, renglon))
+                    frm.DgvPedidos.Item(0, renglon).Value = codigo
+                    Llama(frm, "DgvPedidos_CellEndEdit", frm.DgvPedidos, New DataGridViewCellEventArgs(0, renglon))
+                    If renglon = 1 AndAlso codigo = "MP001" Then Assert.Equal("El código ya está dentro de la colección!!!", frm.LblInfo.Text)
+                Next
+                Assert.Equal({"MP001|MATERIA PRIMA UNO", "MP002|MATERIA PRIMA DOS", "|"}, frm.DgvPedidos.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "|" & r.Cells(1).Value).ToArray)
+                Llama(frm, "tsbGuardar_Click", Nothing, EventArgs.Empty)
+                Assert.Equal("La transacción se realizo de forma correcta", frm.LblInfo.Text)
+                Dim dt = Sql("SELECT idprodh, idmulti FROM sustitucionmulti WHERE idprodp = @p0 ORDER BY idprodh", 1)
+                Assert.Equal({2D, 3D}, dt.Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray)
+                Assert.Equal(3, frm.DgvPedidos.Rows.Count)
+                Assert.Equal(dt.Rows(0)(1).ToString, frm.DgvPedidos.Item(3, 0).Value)
+                frm.txtCodigoP.Text = ""
+            End Sub)
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM sustitucionmulti WHERE idprodp = @p0", 1)
+        End Try
     End Sub
     ' Trabajo: FrmAmp04 Autorizar excedentes. La orden 9401 (liberada, seguimiento 21) se elige con
     ' F3, luego su producto; se autoriza la primera materia prima y Guardar deja bautor en

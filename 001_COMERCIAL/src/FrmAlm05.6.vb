@@ -174,7 +174,7 @@ Partial Public Class FrmAlm05
                             Dim existencias As String = Str(totalExis)
                             ' The shown requirement is the material quantity less the reserved
                             ' amount.
-                            dgvExistencias.Rows.Add(dtComponentesAdmin(i).Item(3), dtComponentesAdmin(i).Item(0), FormatNumber(existencias, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True),
+                            dgvExistencias.Rows.Add(dtComponentesAdmin(i).Item(0), dtComponentesAdmin(i).Item(1), FormatNumber(existencias, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True),
                             FormatNumber(CDbl(dtComponentesAdmin(i).Item(3)) - CDbl(dtComponentesAdmin(i).Item(10)), OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False))
 
 
@@ -227,13 +227,13 @@ Partial Public Class FrmAlm05
 
                         'Esta condición verifica las cantidades mínimas de los productos
                         If bExiste = 0 Then
-                            ' Column 7 shows the icon and column 0 holds "1" or "0" as the covered
-                            ' mark for later steps.
-                            dgvComponente.Item(7, f).Value = My.Resources.tick
-                            dgvComponente.Item(0, f).Value = "1"
+                            ' The Exist. column shows the icon and the hidden existencia column holds
+                            ' "1" or "0" as the covered mark.
+                            dgvComponente.Item(cExist.Index, f).Value = My.Resources.tick
+                            dgvComponente.Item(cBanExis.Index, f).Value = "1"
                         Else
-                            dgvComponente.Item(7, f).Value = My.Resources.cross
-                            dgvComponente.Item(0, f).Value = "0"
+                            dgvComponente.Item(cExist.Index, f).Value = My.Resources.cross
+                            dgvComponente.Item(cBanExis.Index, f).Value = "0"
                             ' Columns 8 and 1 are reset only when bChecaExis is 1; otherwise they
                             ' keep their previous values.
                             If bChecaExis = 1 Then

@@ -341,10 +341,12 @@ Public Class AlmacenTests
                     End Using
                     Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
                     Assert.Equal(1, frm.dgvComponente.RowCount)
-                    ' Checar Exist.: la materia prima de la orden con lo requerido (10).
+                    ' Checar Exist.: la materia prima de la orden (código y nombre) con lo requerido (10); el
+                    ' componente conserva su nombre.
                     Llama(frm, "tsbagregar_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvExistencias.RowCount = 2, String.Join(" | ", avisos))
-                    Assert.Equal("MP001|10", frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
+                    Assert.Equal("MP001|MATERIA PRIMA UNO|10", frm.dgvExistencias.Item(0, 1).Value & "|" & frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
+                    Assert.Equal("PRODUCTO TERMINADO UNO", frm.dgvComponente.Item(0, 0).Value)
                     Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
                     espera()
                 End Using

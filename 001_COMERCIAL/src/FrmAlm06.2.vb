@@ -41,7 +41,7 @@ Partial Public Class FrmAlm06
                     sValor = "Ccodigoc01 in ('" & sValor & "')"
                 End If
             Else
-                sValor = ICLSLlenacontrol.ElaboraFiltro("Ccodigoc01", "Ccodigoc01", "'", "")
+                sValor = ICLSLlenacontrol.ElaboraFiltro(FrmPrincipal.Susuario, "Ccodigoc01", "'", "")
                 If sValor = "NULL" Then
                     sValor = "0"
                 End If
@@ -59,7 +59,7 @@ Partial Public Class FrmAlm06
                 End If
 
             Else
-                sValor = ICLSLlenacontrol.ElaboraFiltro("CCODIGOCONCEPTO", "CCODIGOCONCEPTO", "'", "")
+                sValor = ICLSLlenacontrol.ElaboraFiltro(FrmPrincipal.Susuario, "CCODIGOCONCEPTO", "'", "")
                 If sValor = "NULL" Then
                     sValor = "0"
                 End If

@@ -66,7 +66,7 @@ Partial Public Class FrmAlm06
 
         ' The last row of the grid is left out of the sum.
         For nIndice = 0 To dgvMateriaPrima.RowCount - 2
-            dTotal += CDbl(dgvMateriaPrima(2, nIndice).Value)
+            dTotal += CDbl(dgvMateriaPrima(4, nIndice).Value)
         Next
         Return dTotal
     End Function

@@ -380,7 +380,8 @@ Public Class AlmacenTests
     End Function
 
     ' FrmAlm06 Distribuir › Libre: las órdenes 9470 y 9473 (10 de MP001 cada una) se pasan a la lista,
-    ' Filtrar trae su materia prima y Aceptar reparte los 6 capturados según la explosión (3 y 3).
+    ' Filtrar trae su materia prima; Aceptar sin cantidades lo avisa, y con 6 capturados los reparte
+    ' según la explosión (3 y 3).
     <Fact>
     Public Sub DistribucionLibreReparteLaCantidadEntreLasOrdenes()
         AbreEmpresaDemo()
@@ -400,6 +401,10 @@ Public Class AlmacenTests
                         Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
                     Next
                     Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Espera(Function() avisos.Count > 0)
+                    Assert.Equal({"No se ha introducido cantidades para su distribución"}, avisos.ToArray)
+                    avisos.Clear()
                     Dim mp As DataGridViewRow = frm.dgvMateriaPrima.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001")
                     mp.Cells(4).Value = "6"
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
@@ -413,9 +418,9 @@ Public Class AlmacenTests
         End Try
     End Sub
 
-    ' Trabajo: FrmAlm06 Guardar. El renglón de distribución que deja Aceptar (orden, materia prima,
-    ' explosión, distribución, almacén, ident, idprodu01) asienta la distribución en el SDK como
-    ' salida del concepto 2.
+    ' Trabajo: FrmAlm06 Guardar, desde el menú. El concepto se elige con "..." entre los de salida que
+    ' la lista del usuario 9470 permite (3); el renglón de distribución que deja Aceptar (orden, materia
+    ' prima, explosión, distribución, almacén, ident, idprodu01) asienta la distribución en el SDK.
     <Fact>
     Public Sub DistribucionDeSalidasAsientaLaSalidaDeLaOrden()
         AbreEmpresaDemo()
@@ -426,20 +431,25 @@ Public Class AlmacenTests
         Sql("INSERT INTO tblreservado (idplanea, lote, cantidad, acumulado) VALUES (@p0, 'LT-9470', 10, 0)", ident)
         Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9470"
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9470, '3,', 1000)")
         Dim avisos As New List(Of String)
         Try
             EnCulturaMx(Sub()
-                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
-                    frm.Show()
-                    frm.txtCodConcep.Text = "2"
+                EnLaOpcion(Of COMERCIAL.FrmAlm06)("M40009", avisos, Sub(frm)
+                    Using EligeEnBusqueda("3", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.txtCodConcep.Text = "3", frm.txtCodConcep.Text & ": " & String.Join(" | ", avisos))
                     frm.dgvDistribucion.Rows.Add("9470->OP", "MP001", "MATERIA PRIMA UNO", "12", "10", "1", ident.ToString, "2")
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
-                End Using
+                End Sub)
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY M.CIDMOVIMIENTO", ultimo)
                 Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
-                Assert.Equal("2|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                Assert.Equal("3|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
                 ' actualizaPlaneacion suma la salida al renglón de la orden.
                 Assert.Equal(10D, CDec(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
@@ -454,6 +464,8 @@ Public Class AlmacenTests
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM planea_produccion WHERE orden=9470")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9470 AND ctipodoc=1000")
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
         End Try
     End Sub
 

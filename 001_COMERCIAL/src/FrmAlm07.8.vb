@@ -43,8 +43,8 @@ Partial Public Class FrmAlm07
         End If
 
         If sTipoSistema = "AdminPAQ" Then
-            ' Configuration 68 selects the permission source: the user's stored concept list or
-            ' the permissions procedure.
+            ' Configuration 68 selects the permission source: the user's stored concept list
+            ' (ctipodoc 1002) or the one ElaboraFiltro reads for the user (ctipodoc 1000).
             If iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=68 and ctipodoc=102", "I") = True Then
                 sFiltro = iclsDevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ident=" & FrmPrincipal.Susuario & " and ctipodoc=1002", "S").Trim
                 If sFiltro = "NULL" Then
@@ -56,7 +56,7 @@ Partial Public Class FrmAlm07
                     sFiltro = "Ccodigoc01 in ('" & sFiltro & "')"
                 End If
             Else
-                sFiltro = ICLSLlenacontrol.ElaboraFiltro("EXEC stp_devuelvePermisosUsuario 4002", "Ccodigoc01", "'", "")
+                sFiltro = ICLSLlenacontrol.ElaboraFiltro(FrmPrincipal.Susuario, "Ccodigoc01", "'", "")
                 If sFiltro = "NULL" Then sFiltro = "0"
 
             End If
@@ -72,7 +72,7 @@ Partial Public Class FrmAlm07
                     sFiltro = "CCODIGOCONCEPTO in ('" & sFiltro & "')"
                 End If
             Else
-                sFiltro = ICLSLlenacontrol.ElaboraFiltro("EXEC stp_devuelvePermisosUsuario 4001", "CCODIGOCONCEPTO", "'", "")
+                sFiltro = ICLSLlenacontrol.ElaboraFiltro(FrmPrincipal.Susuario, "CCODIGOCONCEPTO", "'", "")
                 If sFiltro = "NULL" Then sFiltro = "0"
 
             End If

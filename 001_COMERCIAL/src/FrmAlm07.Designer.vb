@@ -1158,7 +1158,7 @@ Partial Class FrmAlm07
         pnlMsg.BackgroundImageLayout = ImageLayout.Stretch
         pnlMsg.Controls.Add(PicMsg)
         pnlMsg.Controls.Add(LblInfo)
-        pnlMsg.Location = New Point(0, 20)
+        pnlMsg.Location = New Point(0, 45)
         pnlMsg.Name = "pnlMsg"
         pnlMsg.Size = New Size(541, 27)
         pnlMsg.TabIndex = 116

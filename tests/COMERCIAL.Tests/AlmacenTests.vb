@@ -526,6 +526,29 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' FrmAlm07: el "..." del concepto lista las entradas que permite la lista de conceptos del usuario
+    ' 9471 (ElaboraFiltro, como Movimientos en automático) y deja el elegido en el documento.
+    <Fact>
+    Public Sub EntradaPorDevolucionEligeSuConceptoEnLaBusqueda()
+        AbreEmpresaDemo()
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9471"
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9471, '1,3,', 1000)")
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
+                Using EligeEnBusqueda("1", avisos)
+                    Llama(frm, "Button2_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.Equal("1|ENTRADA AL ALMACÉN", frm.txtCodConcep.Text & "|" & frm.txtDesConcep.Text.Trim)
+            End Sub)
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM tblconceptostk WHERE ident=9471 AND ctipodoc=1000")
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
+        End Try
+    End Sub
+
     ' Trabajo: FrmAmp06 Ejecutar. El rango de órdenes 9472 trae la orden como encabezado y su materia
     ' prima pendiente (cantidad - salida_act) con unidad, serie e ident de planea_produccion.
     <Fact>

@@ -94,10 +94,11 @@ Partial Class FrmAlm03
         Me.ToolStrip1.BackColor = System.Drawing.SystemColors.ButtonHighlight
         Me.ToolStrip1.BackgroundImage = Global.COMERCIAL.My.Resources.Resources.BarraM
         Me.ToolStrip1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(55, 55)
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator3, Me.tsbAceptar, Me.tsbEliminar, Me.tsbBorrar, Me.ToolStripSeparator4, Me.tsbSalir})
-        Me.ToolStrip1.Location = New System.Drawing.Point(179, 3)
+        Me.ToolStrip1.Location = New System.Drawing.Point(530, 3)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.ToolStrip1.Size = New System.Drawing.Size(708, 58)

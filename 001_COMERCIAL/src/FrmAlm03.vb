@@ -430,7 +430,7 @@ Public Class FrmAlm03
         If resp = 0 Then
             Dim seguimiento() As String
 
-            If existenciaLote >= 0 = False Then
+            If existenciaLote >= 0 Then
                 iclsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciaLote & " WHERE Cidprodu01=" & DgvMovAlmacen("idProd1", posAct).Value & " AND Lote='" & TextoLiteral(DgvMovAlmacen("lote2", posAct).Value) & "' AND CidAlmacen=" & DgvMovAlmacen("idAlm1", posAct).Value)
 
             End If
@@ -494,6 +494,7 @@ Public Class FrmAlm03
                     Exit Sub
                 End If
                 Me.tsbAceptar.Enabled = False
+                iclsLlenaControl.Mensaje(Me.LblInfo, Me.picMsg)
                 Me.Refresh()
                 Dim nR As Integer = Me.DgvMovAlmacen.RowCount - 1
                 For i As Integer = 0 To nR Step 1
@@ -520,7 +521,7 @@ Public Class FrmAlm03
                     End If
 
                 Next
-                iclsLlenaControl.Mensaje(Me.LblInfo, Me.picMsg, "la operación se realizó de forma exitosa", 6)
+                If LblInfo.Text = "" Then iclsLlenaControl.Mensaje(Me.LblInfo, Me.picMsg, "la operación se realizó de forma exitosa", 6)
                 picMsg.Focus()
                 tsbAceptar.Enabled = True
                 Me.Refresh()

@@ -632,8 +632,10 @@ Public Class AlmacenTests
     End Sub
 
     ' Trabajo: FrmAlm03 Modificación seguimiento Producción. Entrada 9480 (concepto 1) de la orden 9480
-    ' con dos partidas de PT001 (lotes LT-9480 y LT-9481, ya acumulados): se elige el tipo y el folio
-    ' con F3, Aceptar lleva la cantidad cambiada al movimiento y Eliminar quita la otra partida.
+    ' con dos partidas de PT9480 (lotes LT-9480 y LT-9481, ya acumulados): se elige el tipo y el folio
+    ' con F3; bajar una partida más allá de las existencias del anfitrión se rechaza con su aviso y no
+    ' cambia nada; Aceptar lleva la cantidad cambiada al movimiento y a su lote, y Eliminar quita la
+    ' otra partida y la saca de su lote.
     <Fact>
     Public Sub ModificacionDeSeguimientoCambiaYEliminaPartidas()
         AbreEmpresaDemo()
@@ -642,16 +644,21 @@ Public Class AlmacenTests
                         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9480")
                         Sql("DELETE FROM planea_produccion WHERE orden=9480")
                         Sql("DELETE FROM acumuladolotestk WHERE lote IN ('LT-9480', 'LT-9481')")
+                        Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO=9480")
+                        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9480")
                     End Sub
         borra()
+        ' PT9480 tiene 1 en el almacén 1 del anfitrión (entradas del mes en curso, ejercicio 1).
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9480, 'PT9480', 'PRODUCTO 9480')")
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 9480, 1, 1)")
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDCONCEPTODOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CTEXTOEXTRA1) VALUES (9480, 1, 32, 9480, @p0, '9480->OP')", Date.Today)
         For Each m In {New Object() {9480, 5, "LT-9480"}, New Object() {9481, 3, "LT-9481"}}
-            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1, CTEXTOEXTRA2, CIMPORTEEXTRA3, CAFECTAEXISTENCIA) VALUES (@p0, 9480, 32, 1, 1, @p1, '9480->OP', @p2, 1, 1)", m)
-            Sql("INSERT INTO acumuladolotestk (Cidprodu01, Lote, Cunidades, Cidalmacen) VALUES (1, @p1, @p0, 1)", m(1), m(2))
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1, CTEXTOEXTRA2, CIMPORTEEXTRA3, CAFECTAEXISTENCIA) VALUES (@p0, 9480, 32, 9480, 1, @p1, '9480->OP', @p2, 1, 1)", m)
+            Sql("INSERT INTO acumuladolotestk (Cidprodu01, Lote, Cunidades, Cidalmacen) VALUES (9480, @p1, @p0, 1)", m(1), m(2))
         Next
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
-            "VALUES (9480, '', 'OP', '', '1', '0', 'PT001', 1, 1, '1', 10, 10, 'PT001', 0, 8, 0, 0, 0, 0, 1)")
+            "VALUES (9480, '', 'OP', '', '1', '0', 'PT9480', 9480, 1, '1', 10, 10, 'PT9480', 0, 8, 0, 0, 0, 0, 1)")
         Dim avisos As New List(Of String)
         Try
             EnCulturaMx(Sub()
@@ -667,8 +674,13 @@ Public Class AlmacenTests
                     End Using
                     Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
                     Dim fila = Function(lote As String) frm.DgvMovAlmacen.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("lote2").Value) = lote)
+                    fila("LT-9481").Cells("cant").Value = "1"
+                    Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    Assert.Equal("No se puede realizar este movimiento, debido a que tendria existencias negativas en Adminpaq", frm.LblInfo.Text)
+                    fila("LT-9481").Cells("cant").Value = "3"
                     fila("LT-9480").Cells("cant").Value = "7"
                     Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    Assert.Equal("la operación se realizó de forma exitosa", frm.LblInfo.Text)
                     frm.DgvMovAlmacen.CurrentCell = fila("LT-9481").Cells(0)
                     Using ContestaSi(avisos)
                         Llama(frm, "tsbEliminar_Click", frm, EventArgs.Empty)
@@ -677,6 +689,7 @@ Public Class AlmacenTests
                 End Using
                 Assert.Equal({"Deseas eliminar la partida seleccionada"}, avisos.ToArray)
                 Assert.Equal({"9480|7"}, Sql("SELECT CIDMOVIMIENTO, CUNIDADES FROM admMovimientos WHERE CIDDOCUMENTO=9480").Rows.Cast(Of DataRow).Select(Function(f) f(0) & "|" & CDbl(f(1))).ToArray)
+                Assert.Equal({"LT-9480|7", "LT-9481|0"}, Sql("SELECT Lote, Cunidades FROM acumuladolotestk WHERE lote IN ('LT-9480', 'LT-9481') ORDER BY Lote").Rows.Cast(Of DataRow).Select(Function(f) CStr(f(0)).Trim & "|" & CDbl(f(1))).ToArray)
             End Sub)
         Finally
             borra()

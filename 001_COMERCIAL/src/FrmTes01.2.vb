@@ -79,10 +79,9 @@ Partial Public Class FrmTes01
 
 
                     'CHECA TOTAL SURTIDO O NO
-                    If CDbl(Ped.pedido("cunidade01").ToString) > 0.001 Then 'Surtido
-                        ' Any fulfilled quantity above 0.001 counts as fulfilled. The tolerance
-                        ' treats floating residue such as 0.0004 as zero. Only the first row is
-                        ' checked.
+                    If CDbl(Ped.pedido("cunidade01").ToString) <= 0.001 Then 'Surtido
+                        ' cunidade01 holds the pending units: none left (up to 0.001 of floating
+                        ' residue) means fulfilled. Only the first row is checked.
                         BytSurtido = 1
                     Else
                         BytSurtido = 0
@@ -99,7 +98,7 @@ Partial Public Class FrmTes01
                 DgvPedidos.Rows(IntConPartidas).Cells(3).Value = FormatNumber(Ped.pedido("Cunidades").ToString(), decCantidad, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(4).Value = FormatNumber(Ped.pedido("Cprecio").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(5).Value = FormatNumber(Ped.pedido("CNETO1").ToString(), decPrecio, TriState.True, 0, 0)
-                DgvPedidos.Rows(IntConPartidas).Cells(6).Value = FormatNumber(Ped.pedido("ctotal").ToString(), decPrecio, TriState.True, 0, 0)
+                DgvPedidos.Rows(IntConPartidas).Cells(6).Value = FormatNumber(Ped.pedido("CTOTAL1").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(7).Value = Ped.pedido("Cretenci01").ToString()
                 'DgvPedidos.Rows(IntConPartidas).Cells(8).Value = FormatNumber(Ped.pedido("CEXISTENCIA").ToString(), decPrecio, TriState.True, 0, 0)
                 DgvPedidos.Rows(IntConPartidas).Cells(8).Value = Trim(Ped.pedido("Cimporte01").ToString())

@@ -89,15 +89,13 @@ Partial Public Class FrmVts01
                 DgvPedidos.Rows(posicion).Cells(4).Value = FormatNumber(doctos.pedido("Creferen01").ToString, 2)
                 DgvPedidos.Rows(posicion).Cells(5).Value = FormatNumber(doctos.pedido("Cdescuen01").ToString, 2)
                 DgvPedidos.Rows(posicion).Cells(6).Value = FormatNumber(doctos.pedido("Cimporte02").ToString, 3)
-                DgvPedidos.Rows(posicion).Cells(7).Value = doctos.pedido("Cretenci01").ToString
+                DgvPedidos.Rows(posicion).Cells(7).Value = FormatNumber(doctos.pedido("CTOTAL1").ToString, 2)
                 DgvPedidos.Rows(posicion).Cells(8).Value = FormatNumber(doctos.pedido("Cpresupt01").ToString, 3)
                 Dim its = Mid(doctos.pedido("Cfechaex01").ToString, 1, 10)
                 ' 30/12/1899 is the zero date that some database tools store in place of an empty
                 ' date. Such values leave the cell blank.
                 If Mid(doctos.pedido("Cfechaex01").ToString, 1, 3) <> "" And its <> "30/12/1899" Then
-                    ' This shows the 11 characters from position 5 onward, not the whole stored
-                    ' text.
-                    DgvPedidos.Rows(posicion).Cells(9).Value = Mid(doctos.pedido("Cfechaex01").ToString, 5, 11)
+                    DgvPedidos.Rows(posicion).Cells(9).Value = its
                 End If
                 DgvPedidos.Rows(posicion).Cells(10).Value = Trim(doctos.pedido("Cobserva01").ToString)
                 DgvPedidos.Rows(posicion).Cells(11).Value = doctos.producto("CidProdu01").ToString

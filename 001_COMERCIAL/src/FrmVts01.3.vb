@@ -92,7 +92,7 @@ Partial Public Class FrmVts01
             '''********************************************************************************************
             '''Aquí verificamos que hayan ingresado la fecha cliente de los productos
             ''''********************************************************************************************
-            For x = 0 To DgvPedidos.RowCount - 2
+            For x = 0 To DgvPedidos.RowCount - 1
                 If IClsDevuelveDts.DevuelveValor("Cidmovim01", "fecha_cliente", "WHERE Cidmovim01=" & DgvPedidos("OrdCli", x).Value, "S") = "NULL" Then
                     Dim fechaCliente As Date = CDate(DgvPedidos("Column10", x).Value)
                     If sTipoSistema = "AdminPAQ" Then
@@ -179,12 +179,12 @@ Partial Public Class FrmVts01
                     & "Cantidad"
 
                 cadena = ""
-                For x = 0 To DgvPedidos.RowCount - 2
+                For x = 0 To DgvPedidos.RowCount - 1
                     cadena &= Chr(13) _
-                        & Mid(Trim(DgvPedidos.Item(10, x).Value) & Space(14), 1, 16) _
-                        & Mid(Trim(DgvPedidos.Item(11, x).Value) & Space(41), 1, 25) _
+                        & Mid(Trim(DgvPedidos.Item(0, x).Value) & Space(14), 1, 16) _
+                        & Mid(Trim(DgvPedidos.Item(1, x).Value) & Space(41), 1, 25) _
                         & Space(23) _
-                        & DgvPedidos.Item(12, x).Value
+                        & DgvPedidos.Item(2, x).Value
                 Next
                 cadena2 &= cadena
                 Call MsgBox(cadena2, MsgBoxStyle.Information)

@@ -97,7 +97,7 @@ Partial Public Class FrmVts01
             If fechacli() = 1 Then
                 Exit Sub
             End If
-            For i = 0 To Me.DgvPedidos.RowCount - 3
+            For i = 0 To Me.DgvPedidos.RowCount - 1
                 Dim mensaje As String = Me.IClsDevuelveDts.DevuelveValor("Cidmovim01", "fecha_cliente", "WHERE Cidmovim01=" & Me.DgvPedidos.Item("OrdCli", i).Value, "S")
                 If (mensaje) = "NULL" Then
                     Dim fechacalc As Date
@@ -221,8 +221,8 @@ Partial Public Class FrmVts01
                                      descon & "," & motivo & "," &
                                fechaServer.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
                                 Else
-                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)",
-                                                                      folio, Me.estatusPedido, Trim(departamento), If(Me.ChkEtiqueta.Checked, 1, 0), If(Me.ChkReetiqueta.Checked, 1, 0), Val(motivo), fechaServer)
+                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida) SELECT @p0,@p1,@p2,@p3,@p4,@p5,@p6,'P',D.CSERIEDOCUMENTO,M.CNUMEROMOVIMIENTO FROM admMovimientos M INNER JOIN admDocumentos D ON D.CIDDOCUMENTO=M.CIDDOCUMENTO WHERE M.CIDDOCUMENTO=@p7",
+                                                                      folio, Me.estatusPedido, Trim(departamento), If(Me.ChkEtiqueta.Checked, 1, 0), If(Me.ChkReetiqueta.Checked, 1, 0), Val(motivo), fechaServer, Me.idDetalle)
                                 End If
                                 MsgBox("Se ha solicitado la suspención del pedido", MsgBoxStyle.Information)
                             Case 1

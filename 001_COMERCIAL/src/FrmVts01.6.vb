@@ -243,14 +243,16 @@ Partial Public Class FrmVts01
         depto = Trim(IClsDevuelveDts.DevuelveValor("Depto", "tblconceptostk", "WHERE Ident=20 AND ctipodoc=10", "S"))
 
         If sTipoSistema <> "AdminPAQ" Then
-            Dim existe As Boolean = IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE cfolio = " & TxtNoPedido.Text)
-            Dim valores As Object() = {CDec(TxtNoPedido.Text), idEdo, Trim(depto), If(ChkEtiqueta.Checked, 1, 0), If(ChkReetiqueta.Checked, 1, 0), Val(observ), fecha}
+            Dim existe As Boolean = IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE tipodoc='P' AND cfolio = " & TxtNoPedido.Text)
+            Dim valores As Object() = {CDec(TxtNoPedido.Text), idEdo, Trim(depto), If(ChkEtiqueta.Checked, 1, 0), If(ChkReetiqueta.Checked, 1, 0), Val(observ), fecha, idDetalle}
+            ' One row per line of the order (tipodoc 'P', its series and line), as the other screens keep it.
+            Dim partidas As String = " FROM admMovimientos M INNER JOIN admDocumentos D ON D.CIDDOCUMENTO=M.CIDDOCUMENTO WHERE M.CIDDOCUMENTO=@p7"
             If existe = False Then
-                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)", valores)
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida,explo) SELECT @p0,@p1,@p2,@p3,@p4,@p5,@p6,'P',D.CSERIEDOCUMENTO,M.CNUMEROMOVIMIENTO,0" & partidas, valores)
             Else
-                ClsFuncionesTK.ConsultaParametros("UPDATE Seguimiento SET Estado=@p1,depto=@p2,Etiquetas=@p3,agrupa_lot=@p4,Observacio=@p5,Fecha=@p6 WHERE cfolio=@p0", valores)
+                ClsFuncionesTK.ConsultaParametros("UPDATE Seguimiento SET Estado=@p1,depto=@p2,Etiquetas=@p3,agrupa_lot=@p4,Observacio=@p5,Fecha=@p6 WHERE cfolio=@p0 AND tipodoc='P'", valores)
             End If
-            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)", valores)
+            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida) SELECT @p0,@p1,@p2,@p3,@p4,@p5,@p6,'P',D.CSERIEDOCUMENTO,M.CNUMEROMOVIMIENTO" & partidas, valores)
         ElseIf IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE cfolio = " & TxtNoPedido.Text) = False Then
             IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
             IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")

@@ -481,9 +481,9 @@ Partial Class FrmVts01
         Me.GrpMotivo.Controls.Add(Me.CmbMotivo)
         Me.GrpMotivo.Controls.Add(Me.BtnCanPedido)
         Me.GrpMotivo.Controls.Add(Me.BtnSolicitud)
-        Me.GrpMotivo.Location = New System.Drawing.Point(1056, 516)
+        Me.GrpMotivo.Location = New System.Drawing.Point(1056, 410)
         Me.GrpMotivo.Name = "GrpMotivo"
-        Me.GrpMotivo.Size = New System.Drawing.Size(214, 77)
+        Me.GrpMotivo.Size = New System.Drawing.Size(214, 87)
         Me.GrpMotivo.TabIndex = 2
         Me.GrpMotivo.TabStop = False
         Me.GrpMotivo.Text = "Motivo solicitud de suspensión o cancelación del pedido"
@@ -517,7 +517,7 @@ Partial Class FrmVts01
         Me.BtnSolicitud.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.BtnSolicitud.Location = New System.Drawing.Point(4, 59)
         Me.BtnSolicitud.Name = "BtnSolicitud"
-        Me.BtnSolicitud.Size = New System.Drawing.Size(205, 17)
+        Me.BtnSolicitud.Size = New System.Drawing.Size(205, 21)
         Me.BtnSolicitud.TabIndex = 24
         Me.BtnSolicitud.Text = "   Solicitar Suspensión"
         Me.BtnSolicitud.UseVisualStyleBackColor = True

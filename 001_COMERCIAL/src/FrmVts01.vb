@@ -175,13 +175,21 @@ Partial Public Class FrmVts01
 
     Private Sub buscaTipo()
         Try
-            OdbConnection.GCampo1 = "alltrim(str(cfolio))"
-            OdbConnection.GCampo2 = "Crazonso01"
-            OdbConnection.GCampo3 = "Cfolio"
-            OdbConnection.Gtabla = "Mgw10008"
-            ' The condition is left ending in " AND " for the search to complete with its own
-            ' criterion.
-            OdbConnection.GCondicion = "WHERE Ciddocum02 = " & tipoDocto & " AND "
+            If sTipoSistema = "AdminPAQ" Then
+                OdbConnection.GCampo1 = "alltrim(str(cfolio))"
+                OdbConnection.GCampo2 = "Crazonso01"
+                OdbConnection.GCampo3 = "Cfolio"
+                OdbConnection.Gtabla = "Mgw10008"
+                ' The condition is left ending in " AND " for the search to complete with its own
+                ' criterion.
+                OdbConnection.GCondicion = "WHERE Ciddocum02 = " & tipoDocto & " AND "
+            Else
+                OdbConnection.GCampo1 = "ltrim(rtrim(str(CFOLIO,50)))"
+                OdbConnection.GCampo2 = "CRAZONSOCIAL"
+                OdbConnection.GCampo3 = "CFOLIO"
+                OdbConnection.Gtabla = "admDocumentos"
+                OdbConnection.GCondicion = "WHERE CIDDOCUMENTODE = " & tipoDocto & " AND "
+            End If
 
             IClsConfiguraControl.BuscaF3(Me.TxtNoPedido)
             ' If the search returns an empty code, the box stays empty and nothing is loaded.

@@ -248,9 +248,9 @@ Partial Public Class FrmGen05
 
             If dgvRepFolio.RowCount = 0 Then
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Registro no encontrado", enumMensaje.Avertencia)
-                ' When the folio is not found, the fields are cleared, and in folio mode only
-                ' the folio panel (Panel2) is enabled again so another folio can be typed.
-                ICLSLlenaControl.BloqueaControl(Me, True)
+                ' When the folio is not found, the fields are cleared and the screen is unlocked
+                ' (Consultar and Salir with it), with the folio panel (Panel2) open for another folio.
+                ICLSLlenaControl.BloqueaControl(Me, False)
                 LimpiarDatos()
                 If rbNF.Checked = True Then
                     Panel2.Enabled = True

@@ -209,7 +209,7 @@ Public Partial Class FrmGen10
             Else
                 ' The columns are aliased to the AdminPAQ names, so the filters and RealizaReporte
                 ' read one set of names for both systems.
-                dttPedPendientes = ICLSDevuelveDts.DevuelveDTS("RTRIM(LTRIM(M2.CCODIGOCLIENTE)) AS CCODIGOC01,M8.CFOLIO,M8.CFECHA,M8.CTEXTOEXTRA1 CTEXTOEX01,M8.CRAZONSOCIAL CRAZONSO01,RTRIM(LTRIM(M5.CCODIGOPRODUCTO)) AS CCODIGOP01,M5.CNOMBREPRODUCTO CNOMBREP01,M10.CUNIDADES,M10.CUNIDADESPENDIENTES CUNIDADE03,M10.CFECHAEXTRA CFECHAEX01,LISTA.CLIENTEPRO,FC.CFECHAEX01 AS FECHA_CLI, FC.fechaplan, M10.CIDMOVIMIENTO cidmovim01,M8.CUNIDADESPENDIENTES CUNIDADE01,0.000 AS RESERVADO, 0.000 AS FACTURADO, 0.000 AS PENDIENTE, PP.FINICIAL AS FINICIALP, PP.FFINAL AS FFINALP,M10.COBSERVAMOV COBSERVA01,M10.CNUMEROMOVIMIENTO CNUMEROM01, Seg.ESTADO AS cvl_estado, RTRIM(LTRIM(Ctk.clave)) AS estado,Seg.FECHA,Seg.DEPTO,PP.FOLIO,'' AS particonsec, '' AS retraso, M8.CTOTALUNIDADES CTOTALUN01,M8.CUNIDADESPENDIENTES CUNIDADE01,seg.TIPODOC,M8.CIDDOCUMENTODE,CIDCONCEPTODOCUMENTO", "admproductos M5 INNER JOIN admMovimientos M10 ON M5.CIDPRODUCTO= M10.CIDPRODUCTO AND M5.CIDPRODUCTO != 0 LEFT JOIN PLANEA_PRODUCCION PP ON PP.cidmovim01 = M10.CIDMOVIMIENTO AND PP.SUFIJO = 1 LEFT JOIN admDocumentos M8 ON M8.CIDDOCUMENTO = M10.CIDDOCUMENTO AND M8.CIDCONCEPTODOCUMENTO = 2 AND M8.CCANCELADO = 0 INNER JOIN admClientes M2 ON M2.CIDCLIENTEPROVEEDOR = M8.CIDCLIENTEPROVEEDOR LEFT JOIN LISTA LISTA ON M8.CIDCLIENTEPROVEEDOR = LISTA.CIDCLIEN01 AND M10.CIDPRODUCTO = LISTA.CIDPRODU01 LEFT JOIN FECHA_CLIENTE FC ON M10.CIDMOVIMIENTO = FC.CIDMOVIM01 LEFT JOIN seguimiento Seg ON M8.CFOLIO = Seg.CFOLIO LEFT JOIN tblconceptostk Ctk ON Ctk.ident = Seg.ESTADO AND Ctk.ctipodoc = 10", "ORDER BY M10.CIDMOVIMIENTO ASC", 0).Tables(0)
+                dttPedPendientes = ICLSDevuelveDts.DevuelveDTS("RTRIM(LTRIM(M2.CCODIGOCLIENTE)) AS CCODIGOC01,M8.CFOLIO,M8.CFECHA,M8.CTEXTOEXTRA1 CTEXTOEX01,M8.CRAZONSOCIAL CRAZONSO01,RTRIM(LTRIM(M5.CCODIGOPRODUCTO)) AS CCODIGOP01,M5.CNOMBREPRODUCTO CNOMBREP01,M10.CUNIDADES,M10.CUNIDADESPENDIENTES CUNIDADE03,M10.CFECHAEXTRA CFECHAEX01,LISTA.CLIENTEPRO,FC.CFECHAEX01 AS FECHA_CLI, FC.fechaplan, M10.CIDMOVIMIENTO cidmovim01,M8.CUNIDADESPENDIENTES CUNIDADE01,0.000 AS RESERVADO, 0.000 AS FACTURADO, 0.000 AS PENDIENTE, PP.FINICIAL AS FINICIALP, PP.FFINAL AS FFINALP,M10.COBSERVAMOV COBSERVA01,M10.CNUMEROMOVIMIENTO CNUMEROM01, Seg.ESTADO AS cvl_estado, RTRIM(LTRIM(Ctk.clave)) AS estado,Seg.FECHA,Seg.DEPTO,PP.FOLIO,'' AS particonsec, '' AS retraso, M8.CTOTALUNIDADES CTOTALUN01,M8.CUNIDADESPENDIENTES CUNIDADE01,seg.TIPODOC,M8.CIDDOCUMENTODE,CIDCONCEPTODOCUMENTO", "admproductos M5 INNER JOIN admMovimientos M10 ON M5.CIDPRODUCTO= M10.CIDPRODUCTO AND M5.CIDPRODUCTO != 0 LEFT JOIN PLANEA_PRODUCCION PP ON PP.cidmovim01 = M10.CIDMOVIMIENTO AND PP.SUFIJO = 1 LEFT JOIN admDocumentos M8 ON M8.CIDDOCUMENTO = M10.CIDDOCUMENTO AND M8.CIDCONCEPTODOCUMENTO = 2 AND M8.CCANCELADO = 0 INNER JOIN admClientes M2 ON M2.CIDCLIENTEPROVEEDOR = M8.CIDCLIENTEPROVEEDOR LEFT JOIN LISTA LISTA ON M8.CIDCLIENTEPROVEEDOR = LISTA.CIDCLIEN01 AND M10.CIDPRODUCTO = LISTA.CIDPRODU01 LEFT JOIN FECHA_CLIENTE FC ON M10.CIDMOVIMIENTO = FC.CIDMOVIM01 LEFT JOIN seguimiento Seg ON M8.CFOLIO = Seg.CFOLIO AND M10.CNUMEROMOVIMIENTO = Seg.partida LEFT JOIN tblconceptostk Ctk ON Ctk.ident = Seg.ESTADO AND Ctk.ctipodoc = 10", "ORDER BY M10.CIDMOVIMIENTO ASC", 0).Tables(0)
             End If
             If dttPedPendientes.Rows.Count > 0 Then
 
@@ -545,7 +545,7 @@ Public Partial Class FrmGen10
                     hojaTrabajo.Cells(Row_I, Col_I + 3) = Tablareporte.Rows(i)(4)
                     Row_I += 1
                     hojaTrabajo.Cells(Row_I, Col_I) = "Fecha del cliente"
-                    hojaTrabajo.Cells(Row_I, Col_I + 1) = Tablareporte.Rows(i)(10)
+                    hojaTrabajo.Cells(Row_I, Col_I + 1) = Tablareporte.Rows(i)(8)
                     hojaTrabajo.Cells(Row_I + 1, Col_I) = "Cod. Cliente"
                     hojaTrabajo.Cells(Row_I + 1, Col_I + 1) = Tablareporte.Rows(i)(0)
                     ' This colours column H from the row below the current one down to four rows
@@ -602,7 +602,7 @@ Public Partial Class FrmGen10
                     hojaTrabajo.Cells(Row_I, Col_I + 1) = Tablareporte.Rows(i)(17)
 
                     hojaTrabajo.Cells(Row_I, Col_I + 2) = "Orden cliente:"
-                    hojaTrabajo.Cells(Row_I, Col_I + 3) = Tablareporte.Rows(i)(11)
+                    hojaTrabajo.Cells(Row_I, Col_I + 3) = Tablareporte.Rows(i)(5)
 
                     Row_I += 3
                 Next
@@ -691,7 +691,7 @@ Public Partial Class FrmGen10
                 ReportesRow.Col9 = ""
             Else
                 ' A value equal to "12:00:00 a.m." is shown blank, the same as an empty one.
-                If rowfiltro(cont)("fecha_cli") = "12:00:00 a.m." Then
+                If rowfiltro(cont)("fecha_cli").ToString = "12:00:00 a.m." Then
                     ReportesRow.Col9 = ""
                 Else
                     ReportesRow.Col9 = rowfiltro(cont)("fecha_cli")
@@ -732,8 +732,8 @@ Public Partial Class FrmGen10
             ReportesRow.Col15 = Convert.ToString(FormatNumber(rowfiltro(cont)("reservado"), 3))
             ReportesRow.Col16 = Convert.ToString(FormatNumber(rowfiltro(cont)("cunidade03"), 2))
             ReportesRow.Col17 = Convert.ToString(rowfiltro(cont)("cobserva01").ToString)
-            ' CNUMEROM01 is divided by 100, so 300 becomes 3.
-            ReportesRow.Col18 = Convert.ToString(CInt(rowfiltro(cont)("CNUMEROM01").ToString) / 100)
+            ' AdminPAQ numbers the lines 100, 200…: CNUMEROM01 300 becomes 3; on the SQL path it is the line itself.
+            ReportesRow.Col18 = Convert.ToString(CInt(rowfiltro(cont)("CNUMEROM01").ToString) / If(sTipoSistema = "AdminPAQ", 100, 1))
             ReportesRow.Col19 = Convert.ToString(rowfiltro(cont)("retraso").ToString)
             ReportesRow.Col21 = Convert.ToString(rowfiltro(cont)("tipodoc").ToString)
 

@@ -96,7 +96,7 @@ Partial Public Class ClsFuncionesSDK
                 aDocumento.aSerie = serieAfai
             Else
 
-                If iclsDevuelveDts.DevuelveValor("DM.CIDDOCUMENTODE", "admConceptos CD inner join admDocumentosModelo DM on cd.CIDDOCUMENTODE=DM.CIDDOCUMENTODE", "where CD.CCODIGOCONCEPTO='" & TextoSql(CodConcepto) & "'", "S").Trim = "4" Then
+                If iclsDevuelveDts.DevuelveValor("DM.CIDDOCUMENTODE", "admConceptos CD inner join admDocumentosModelo DM on cd.CIDDOCUMENTODE=DM.CIDDOCUMENTODE", "where CD.CCODIGOCONCEPTO='" & TextoSql(CodConcepto) & "'", "S").Trim Like "[46]" Then
                     aDocumento.aCodigoCteProv = codcte
                 End If
 
@@ -144,7 +144,7 @@ Partial Public Class ClsFuncionesSDK
                     If DgvMovimiento.ColumnCount >= 16 Then
                         sopas = DgvMovimiento.Rows.Item(i).Cells("Costo").Value
                     End If
-                    If tipoDoc = 4 Then
+                    If tipoDoc = 4 Or tipoDoc = 6 Then
                         pinches = Trim(DgvMovimiento.Rows.Item(i).Cells("precio").Value)
                     Else
                         pinches = 0
@@ -217,7 +217,7 @@ Partial Public Class ClsFuncionesSDK
                             .aUnidades = aunidades
                         End If
                         .aCodProdSer = codProd
-                        If tipoDoc = "4" Then
+                        If tipoDoc = "4" Or tipoDoc = "6" Then
                             .aPrecio = pinches
                         Else
                         End If

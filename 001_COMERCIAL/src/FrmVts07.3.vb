@@ -215,7 +215,8 @@ Partial Public Class FrmVts07
         lblCont.Text = cont
         lblTotal.Text = dtTotal.Rows.Count
 
-        Panel3.Visible = False
+        ' The document panel shows the loaded document, with its own Salir back to the sheets.
+        Panel3.Visible = True
         tsbFactura.Enabled = False
         TsbGuardar.Enabled = True
         IClsLlenaControl.Mensaje(LblInfo, PictureBox2, "", 0)

@@ -28,7 +28,7 @@ Partial Public Class FrmVts07
                 tsbPedido.Enabled = True
                 tsbSalir.Enabled = True
                 tsbFactura.Enabled = True
-                Panel3.Visible = True
+                Panel3.Visible = False
                 IClsLlenaControl.Mensaje(LblInfo, PictureBox2, "Espere un momento... proceso activo", enmProcesando)
 
                 IClsLlenaControl.BloqueaControl(Me, True)

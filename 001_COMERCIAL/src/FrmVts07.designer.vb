@@ -433,8 +433,6 @@ Partial Class FrmVts07
         Me.Panel3.Controls.Add(Me.Dt1)
         Me.Panel3.Controls.Add(Me.Label9)
         Me.Panel3.Controls.Add(Me.txtObserv)
-        Me.Panel3.Controls.Add(Me.Panel18)
-        Me.Panel3.Controls.Add(Me.Panel17)
         Me.Panel3.Controls.Add(Me.Panel16)
         Me.Panel3.Controls.Add(Me.Panel15)
         Me.Panel3.Controls.Add(Me.Panel14)
@@ -443,7 +441,9 @@ Partial Class FrmVts07
         Me.Panel3.Controls.Add(Me.Panel10)
         Me.Panel3.Controls.Add(Me.Panel4)
         Me.Panel3.Controls.Add(Me.dgvDocumento)
-        Me.Panel3.Location = New System.Drawing.Point(-78, 145)
+        Me.Panel3.Controls.Add(Me.Panel18)
+        Me.Panel3.Controls.Add(Me.Panel17)
+        Me.Panel3.Location = New System.Drawing.Point(0, 145)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(969, 525)
         Me.Panel3.TabIndex = 43
@@ -1229,7 +1229,7 @@ Partial Class FrmVts07
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1114, 573)
+        Me.ClientSize = New System.Drawing.Size(1114, 672)
         Me.Controls.Add(Me.Panel11)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.pnlMsg)

@@ -259,7 +259,7 @@ Public Class FrmGen13
                                                           " WHERE  pp.padre='0' AND pp.orden=" & CLng(txtPedido.Text.Trim).ToString,
                                                           Calendario_Prod).Tables(0)
             Else
-                dtOrdenProd = ICLSDevuelveDts.DevuelveDTS(" idprodu01, LTRIM(m5.CCODIGOPRODUCTO)+ LTRIM(folio)  as producto ",
+                dtOrdenProd = ICLSDevuelveDts.DevuelveDTS(" DISTINCT idprodu01, LTRIM(m5.CCODIGOPRODUCTO)+ LTRIM(folio)  as producto, folio ",
                                                           " admProductos m5 INNER JOIN planea_produccion pp ON m5.CIDPRODUCTO=pp.idprodu01 ",
                                                           " WHERE  pp.padre='0' AND pp.orden=" & CLng(txtPedido.Text.Trim).ToString,
                                                           CALENDARIO1).Tables(0)
@@ -377,10 +377,8 @@ Public Class FrmGen13
                     ICLSLlenaControl.BloqueaControl(Me, True)
                     LimpiarCampos()
                     OrdenP = cbOrdenProd.SelectedValue.ToString.Trim
-                    ' The folio is taken as the last four characters of the shown text, which the
-                    ' product query builds as code followed by folio. This only holds while every
-                    ' folio is exactly four characters long.
-                    sFolio = cbOrdenProd.Text.Substring(cbOrdenProd.Text.Length - 4, 4)
+                    ' The folio is the chosen row's own, whatever its length (the shown text is code followed by folio).
+                    sFolio = CType(cbOrdenProd.SelectedItem, DataRowView)("folio").ToString.Trim
 
                     Me.BackgroundWorker2.RunWorkerAsync()
                 Else

@@ -139,9 +139,10 @@ Public Class FrmVts02
                     ICLSManttoTablas.operacion("UPDATE planea_produccion SET cancel_vir=1 WHERE orden=" & CStr(p_folio) & " and seriedoc = '" & Replace(p_serie, "'", "''") & "' and tipodoc = '" & Replace(p_tipodoc, "'", "''") & "'")
                 End If
 
-                ' The grid is bound, so this also removes the row from bsDatos without reloading
-                ' the query.
-                dgvCerrarPedido.Rows.Remove(dgvCerrarPedido.CurrentRow)
+                ' The list is read again as on opening (unbound while the worker fills it): the closed
+                ' order, every row of it, drops out, as its plan rows are now cancel_vir.
+                dgvCerrarPedido.DataSource = Nothing
+                BackgroundWorker1.RunWorkerAsync()
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Proceso terminado... Puede continuar", 2)
             End If
         Catch ex As Exception

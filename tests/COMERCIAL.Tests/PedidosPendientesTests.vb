@@ -7,27 +7,32 @@ Public Class PedidosPendientesTests
 
 
 
-    ' El pedido 9230 (PT001 por 10, 6 pendientes, entrega 15/06/2030) en el estado 9233, y un
-    ' documento del concepto 1027 que reserva 4 de esa partida.
+    ' El pedido 9230 de dos partidas (PT001 por 10, 6 pendientes, entrega 15/06/2030, fecha del cliente
+    ' 20/06/2030; MP001 por 2.5) en el estado 9233, cada partida con su seguimiento, y un documento del
+    ' concepto 1027 que reserva 4 y 1.5 de ellas.
     Private Shared Sub SiembraPedido()
         BorraPedido()
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CTOTALUNIDADES, CUNIDADESPENDIENTES, CCANCELADO, CTEXTOEXTRA1) " &
-            "VALUES (9230, 2, 2, '', 9230, @p0, 1, 'CLIENTE DEMO SA DE CV', 10, 6, 0, 'OC-9230'), (9231, 2, 1027, '', 9231, @p0, 1, 'CLIENTE DEMO SA DE CV', 4, 0, 0, '')", New Date(2030, 6, 1))
+            "VALUES (9230, 2, 2, '', 9230, @p0, 1, 'CLIENTE DEMO SA DE CV', 12.5, 8.5, 0, 'OC-9230'), (9231, 2, 1027, '', 9231, @p0, 1, 'CLIENTE DEMO SA DE CV', 5.5, 0, 0, '')", New Date(2030, 6, 1))
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CFECHAEXTRA, COBSERVAMOV, CIDMOVTOORIGEN) " &
-            "VALUES (9230, 9230, 100, 1, 10, 6, @p0, 'URGENTE', 0), (9231, 9231, 100, 1, 4, 0, @p0, '', 9230)", New Date(2030, 6, 15))
+            "VALUES (9230, 9230, 1, 1, 10, 6, @p0, 'URGENTE', 0), (9232, 9230, 2, 2, 2.5, 2.5, @p0, '', 0), (9231, 9231, 1, 1, 4, 0, @p0, '', 9230), (9233, 9231, 2, 2, 1.5, 0, @p0, '', 9232)", New Date(2030, 6, 15))
+        Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc) VALUES (9230, 9230, @p0, 0)", New Date(2030, 6, 20))
         Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc) VALUES (9233, 'EN PRODUCCION', 'EN PRODUCCION', 'Ventas', 10)")
-        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo, fecha) VALUES (9230, 9233, 'Ventas', 'P', '', 1, 0, @p0)", New Date(2030, 6, 1))
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo, fecha) VALUES (9230, 9233, 'Ventas', 'P', '', 1, 0, @p0), (9230, 9233, 'Ventas', 'P', '', 2, 0, @p0)", New Date(2030, 6, 1))
     End Sub
 
     Private Shared Sub BorraPedido()
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (9230, 9231)")
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9230, 9231)")
+        Sql("DELETE FROM fecha_cliente WHERE cfolio=9230")
         Sql("DELETE FROM seguimiento WHERE cfolio=9230")
         Sql("DELETE FROM tblconceptostk WHERE ident=9233 AND ctipodoc=10")
     End Sub
 
-    ' Trabajo: Consultar con el tipo de pedido, el rango de entrega y el estado elegido: el libro
-    ' "Pendientes" y su PDF salen bajo C:\ReportesProduccion (aquí, relativo a la carpeta actual).
+    ' Trabajo, desde el menú (Pedidos Pendientes por Entregar): Consultar con el tipo de pedido, el rango de
+    ' entrega y el estado elegido: el libro "Pendientes" y su PDF salen bajo C:\ReportesProduccion (aquí,
+    ' relativo a la carpeta actual), con un bloque por partida (cada una una vez), su número de movimiento,
+    ' la orden del cliente y la fecha del cliente.
     <Fact>
     Public Sub ConsultarHaceElLibroDeLosPedidosPendientes()
         AbreEmpresaDemo()
@@ -37,31 +42,33 @@ Public Class PedidosPendientesTests
         Try
             ' La forma escribe la fecha del servidor en los selectores dd/MM/yyyy como texto de la cultura.
             LibroDelReporte("rpt9230", "*" & nombre, Sub() EnCulturaMx(Sub()
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmGen10
-                frm.Show()
-                Dim estados As DataGridView = CType(Campo(frm, "dgvTipEstatus"), DataGridView)
-                Espera(Function() estados.DataSource IsNot Nothing)
-                Assert.Empty(avisos)
-                ' F3 del pedido: el concepto de pedidos (documento modelo 2) es el 2 que une la consulta.
-                Using elige As Timer = EligeEnBusqueda("2", avisos)
-                    Llama(frm, "Button1_Click", frm, EventArgs.Empty)
-                End Using
-                ' Día = mes en los límites: el filtro los pasa como texto dd/MM/yyyy.
-                CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = New Date(2030, 1, 1)
-                CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = New Date(2030, 12, 12)
-                estados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("ident").Value) = 9233).Cells("selec").Value = 1
-                Llama(frm, "tstConsulta_Click", frm, EventArgs.Empty)
-                Assert.Empty(avisos)
-            End Using
-                        End Sub),
+                EnLaOpcion(Of FrmGen10)("M10003", avisos, Sub(frm)
+                    Dim estados As DataGridView = CType(Campo(frm, "dgvTipEstatus"), DataGridView)
+                    Espera(Function() estados.DataSource IsNot Nothing)
+                    Assert.Empty(avisos)
+                    ' F3 del pedido: el concepto de pedidos (documento modelo 2) es el 2 que une la consulta.
+                    Using elige As Timer = EligeEnBusqueda("2", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    ' Día = mes en los límites: el filtro los pasa como texto dd/MM/yyyy.
+                    CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = New Date(2030, 1, 1)
+                    CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = New Date(2030, 12, 12)
+                    estados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("ident").Value) = 9233).Cells("selec").Value = 1
+                    Llama(frm, "tstConsulta_Click", frm, EventArgs.Empty)
+                    Assert.Empty(avisos)
+                End Sub)
+            End Sub),
             Sub(libro)
                 Dim hoja = libro.Worksheet("Pendientes")
-                Assert.Equal("Folio", hoja.Cell(6, 7).GetString())
-                Assert.Equal("9230", hoja.Cell(6, 8).GetString())
-                Assert.Equal("EN PRODUCCION", hoja.Cell(7, 10).GetString())
-                Assert.Equal("PT001", hoja.Cell(10, 7).GetString())
-                Assert.Equal(4.0, hoja.Cell(10, 10).GetDouble())
-                Assert.Equal("URGENTE", hoja.Cell(11, 8).GetString())
+                Dim bloques = hoja.Column(7).CellsUsed().Where(Function(c) c.GetString() = "Folio").ToList()
+                Assert.Equal(2, bloques.Count)
+                Dim fila As Integer = bloques.Single(Function(c) hoja.Cell(c.Address.RowNumber + 4, 7).GetString() = "PT001").Address.RowNumber
+                Assert.Equal("9230", hoja.Cell(fila, 8).GetString())
+                Assert.Equal("EN PRODUCCION", hoja.Cell(fila + 1, 10).GetString())
+                Assert.StartsWith("20/06/2030", hoja.Cell(fila + 2, 8).GetString())
+                Assert.Equal(4.0, hoja.Cell(fila + 4, 10).GetDouble())
+                Assert.Equal("URGENTE", hoja.Cell(fila + 5, 8).GetString())
+                Assert.Equal({"1", "OC-9230"}, {hoja.Cell(fila + 6, 8).GetString(), hoja.Cell(fila + 6, 10).GetString()})
             End Sub)
         Finally
             BorraPedido()

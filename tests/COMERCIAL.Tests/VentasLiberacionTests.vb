@@ -43,7 +43,7 @@ Public Class VentasLiberacionTests
 
     ' Abre la liberación (espera su carga en segundo plano) y teclea el folio del pedido, como el usuario.
     Private Shared Sub AbreConPedido(frm As FrmVts01, folio As String)
-        frm.Show()
+        If Not frm.Visible Then frm.Show()
         Espera(Function() Campo(frm, "dtProducto") IsNot Nothing AndAlso Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
         Pausa(0.5)
         CType(Campo(frm, "TxtNoPedido"), TextBox).Text = folio
@@ -55,37 +55,49 @@ Public Class VentasLiberacionTests
         Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc) VALUES (@p0, @p1, @p1, 'Tesoreria', @p2)", ident, clave, ctipodoc)
     End Sub
 
+    ' Desde el menú (Tesoreria): un pedido nuevo de dos partidas (unidades pendientes, 1 y 2.5 piezas) que
+    ' espera en Tesorería (estado 15) y que Pedidos marcó como excedido (CIMPORTEEXTRA1=1) se carga con su
+    ' estado, Embarque habilitado y el total de cada partida; la liberación deja ambas partidas liberadas.
     <Fact>
     Public Sub TesoreriaLiberaElCreditoDeUnPedidoExcedido()
         AbreEmpresaDemo()
-        ' el pedido espera en Tesorería (estado 15) y Pedidos lo marcó como excedido (CIMPORTEEXTRA1=1)
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
-        SiembraEstado(9301, "LIBERADO CRÉDITO", 10)
+        Dim liberado As DataTable = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND clave='LIBERADO CRÉDITO'")
+        If liberado.Rows.Count = 0 Then SiembraEstado(9301, "LIBERADO CRÉDITO", 10)
+        Dim estadoLiberado As Integer = CInt(Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND clave='LIBERADO CRÉDITO'").Rows(0)(0))
         SiembraEstado(9302, "T", 40)
         SiembraPedido(9300, 1, 15)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA) VALUES (93001, 9300, 2, 1, 2.5, 2.5, 20, 50, 8, 0, 58, @p0)", Today)
+        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=3.5, CTOTAL=174 WHERE CIDDOCUMENTO=9300")
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (9300, 15, 'Ventas', 'P', '', 2, 0)")
         Dim avisos As New List(Of String)
-        Dim t As Timer = Contesta("¿Desea autorizar", DialogResult.Yes, avisos)
-        Dim frm As New FrmTes01
-        frm.Show()
-        Pausa(2)
-        CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9300"
-        Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
-        Assert.Empty(avisos)
-        Assert.Equal("CLIENTE DEMO SA DE CV", CType(Campo(frm, "TxtNombre"), TextBox).Text)
-        Assert.Equal("PT001", CType(Campo(frm, "DgvPedidos"), DataGridView).Rows(0).Cells(0).Value)
-        CType(Campo(frm, "CmbTipoDoc"), ComboBox).SelectedValue = 9302D
-        CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
-        Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-        t.Stop()
-
-        Assert.Empty(avisos.Where(Function(a) Not a.Contains("¿Desea autorizar")))
-        Dim seg As DataTable = Sql("SELECT estado, depto FROM seguimiento WHERE cfolio=@p0 AND partida=1", 9300)
-        Assert.Equal(9301, CInt(seg.Rows(0)("estado")))
-        Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=@p1", 9300, 9301).Rows.Count)
-        Assert.Equal(1, CInt(Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9300).Rows(0)(0)))
-        frm.Close()
-        BorraPedido(9300)
-        Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
+        Try
+            Using si As Timer = ContestaSi(avisos)
+                EnLaOpcion(Of FrmTes01)("M10009", avisos, Sub(frm)
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                    Pausa(0.5)
+                    CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9300"
+                    Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+                    Assert.Empty(avisos)
+                    Assert.Equal("CLIENTE DEMO SA DE CV", CType(Campo(frm, "TxtNombre"), TextBox).Text)
+                    Assert.Equal(Sql("SELECT clave FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows(0)(0).ToString.Trim, CType(Campo(frm, "LblEdo"), Label).Text)
+                    Assert.True(CType(Campo(frm, "TstEmbarque"), ToolStripButton).Enabled)
+                    Dim partidas = CType(Campo(frm, "DgvPedidos"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+                    Assert.Equal({116.0, 58.0}, partidas.Select(Function(r) CDbl(r.Cells(6).Value)).OrderByDescending(Function(t) t).ToArray())
+                    CType(Campo(frm, "CmbTipoDoc"), ComboBox).SelectedValue = 9302D
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                End Sub)
+            End Using
+            Assert.Equal({"¿Desea autorizar el crédito?"}, avisos.ToArray())
+            Dim seg As DataTable = Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0 ORDER BY partida", 9300)
+            Assert.Equal({estadoLiberado, estadoLiberado}, seg.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+            Assert.Equal(2, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=@p1 AND tipodoc='P'", 9300, estadoLiberado).Rows.Count)
+            Assert.Equal(1, CInt(Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9300).Rows(0)(0)))
+        Finally
+            BorraPedido(9300)
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
+        End Try
     End Sub
 
     ' Un folio que no existe limpia la forma; F3 elige el 9304 ("9304->", sin serie): se ven solo sus
@@ -155,75 +167,95 @@ Public Class VentasLiberacionTests
         BorraPedido(9310)
     End Sub
 
+    ' Desde el menú (Cerrar Pedidos): de dos pedidos abiertos con planeación se cierra el 9320; su planeación
+    ' queda cancelada, la bitácora lo registra y la lista, leída otra vez, ya no lo trae pero sigue con el 9322.
     <Fact>
     Public Sub CerrarPedidoCancelaSuPlaneacionYDejaBitacora()
         AbreEmpresaDemo()
-        SiembraPedido(9320, 0, 20)
-        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=1 WHERE CIDDOCUMENTO=@p0", 9320)
-        Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9320)
-        Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, cidmovim01, seccion, reservado, salida_act, cancel_vir, estado, ffinal) VALUES (@p0, '', '', 'P', @p0, 1, 5, 3, 0, 0, '')", 9320)
+        For Each folio In {9320, 9322}
+            SiembraPedido(folio, 0, 20)
+            Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=1 WHERE CIDDOCUMENTO=@p0", folio)
+            Sql("DELETE FROM planea_produccion WHERE orden=@p0", folio)
+            Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, cidmovim01, seccion, reservado, salida_act, cancel_vir, estado, ffinal) VALUES (@p0, 'A01', '', 'P', @p0, 1, 5, 3, 0, 0, '')", folio)
+        Next
         SiembraEstado(9321, "CLIENTE CANCELA", 41)
         ' La opción 44 (validar fechas de producción) que lee el cierre; una empresa nueva no la trae.
         Dim sinOpcion44 As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102").Rows.Count = 0
         If sinOpcion44 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Validar fechas', 0, 102)")
         Dim avisos As New List(Of String)
-        Dim t As Timer = Contesta("Desea cerrar el folio", DialogResult.Yes, avisos)
-        Dim frm As New FrmVts02
-        frm.Show()
-        Pausa(2)
-        Dim dgv As DataGridView = CType(Campo(frm, "dgvCerrarPedido"), DataGridView)
-        Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("cfolio").Value) = 9320)
-        dgv.CurrentCell = fila.Cells("cfolioProd")
-        CType(Campo(frm, "cmbMotivoC"), ComboBox).SelectedValue = 9321D
-        CType(Campo(frm, "mskAcceso"), MaskedTextBox).Text = "admin"
-        Llama(frm, "tstCerrarPedido_Click_1", frm, EventArgs.Empty)
-        Pausa(2)
-        t.Stop()
-
-        Assert.Equal(1, avisos.Count)
-        Dim pp As DataTable = Sql("SELECT estado, reservado, cancel_vir FROM planea_produccion WHERE orden=@p0", 9320)
-        Assert.Equal(1, CInt(pp.Rows(0)("estado")))
-        Assert.Equal(3D, CDec(pp.Rows(0)("reservado")))
-        Assert.True(CBool(pp.Rows(0)("cancel_vir")))
-        Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=5", 9320).Rows.Count)
-        frm.Close()
-        Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9320)
-        Sql("DELETE FROM tblconceptostk WHERE ident=@p0", 9321)
-        If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
-        BorraPedido(9320)
+        Dim folios As New List(Of Integer)
+        Try
+            Using si As Timer = ContestaSi(avisos)
+                EnLaOpcion(Of FrmVts02)("M10005", avisos, Sub(frm)
+                    Dim carga As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker)
+                    Espera(Function() Not carga.IsBusy)
+                    Pausa(0.5)
+                    Dim dgv As DataGridView = CType(Campo(frm, "dgvCerrarPedido"), DataGridView)
+                    Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("cfolio").Value) = 9320)
+                    dgv.CurrentCell = fila.Cells("cfolioProd")
+                    CType(Campo(frm, "cmbMotivoC"), ComboBox).SelectedValue = 9321D
+                    CType(Campo(frm, "mskAcceso"), MaskedTextBox).Text = "admin"
+                    Llama(frm, "tstCerrarPedido_Click_1", frm, EventArgs.Empty)
+                    Espera(Function() CType(Campo(frm, "mskAcceso"), MaskedTextBox).Text = "" AndAlso Not carga.IsBusy)
+                    Pausa(0.5)
+                    folios.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("cfolio").Value)))
+                End Sub)
+            End Using
+            Assert.Equal(1, avisos.Count)
+            Assert.DoesNotContain(9320, folios)
+            Assert.Contains(9322, folios)
+            Dim pp As DataTable = Sql("SELECT estado, reservado, cancel_vir FROM planea_produccion WHERE orden=@p0", 9320)
+            Assert.Equal(1, CInt(pp.Rows(0)("estado")))
+            Assert.Equal(3D, CDec(pp.Rows(0)("reservado")))
+            Assert.True(CBool(pp.Rows(0)("cancel_vir")))
+            Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=5", 9320).Rows.Count)
+        Finally
+            Sql("DELETE FROM planea_produccion WHERE orden IN (9320, 9322)")
+            Sql("DELETE FROM tblconceptostk WHERE ident=@p0", 9321)
+            If sinOpcion44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
+            BorraPedido(9320)
+            BorraPedido(9322)
+        End Try
     End Sub
 
-    ' El folio tecleado (y Tab) carga solo ese pedido: totales del documento, código del cliente,
-    ' estado y sus partidas en las columnas de la rejilla (Idprod, OrdCli = movimiento, idAlmacen).
+    ' Desde el menú (Liberación de Pedido Ventas), F3 del folio elige el 9381 y carga solo ese pedido: totales
+    ' del documento, código del cliente, estado y sus partidas en las columnas de la rejilla (Total de la
+    ' partida, F.confirmación dd/MM/yyyy, Idprod, OrdCli = movimiento, idAlmacen).
     <Fact>
-    Public Sub LiberacionDeVentasMuestraElPedidoTecleado()
+    Public Sub LiberacionDeVentasMuestraElPedidoElegidoConF3()
         AbreEmpresaDemo()
         SiembraEstado(9382, "EN VENTAS 9382", 10)
         SiembraPedido(9381, 0, 9382)
         SiembraPedido(9383, 0, 9382)
-        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3, CIDALMACEN=1 WHERE CIDDOCUMENTO IN (9381, 9383)")
+        Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3, CIDALMACEN=1, CFECHAEXTRA=@p0 WHERE CIDDOCUMENTO IN (9381, 9383)", New Date(2030, 6, 15))
         Sql("UPDATE seguimiento SET etiquetas=0, agrupa_lot=0, observacio=0 WHERE cfolio=9381")
         Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9381', 'Centro')")
         Dim avisos As New List(Of String)
-        Dim t As Timer = CierraAvisos(avisos)
-        Dim frm As New FrmVts01
         Try
-            AbreConPedido(frm, "9381")
-            Assert.Empty(avisos)
-            Assert.Equal("100.00", CType(Campo(frm, "TxtNeto"), TextBox).Text)
-            Assert.Equal("116.00", CType(Campo(frm, "TxtTotal"), TextBox).Text)
-            Assert.Equal("C001", CType(Campo(frm, "TxtCodigo"), TextBox).Text.Trim)
-            Assert.Equal("EN VENTAS 9382", CType(Campo(frm, "LblEdo"), Label).Text)
-            Dim dgv As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
-            Dim filas = dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
-            Assert.Single(filas)
-            Assert.Equal("PT001", CStr(filas(0).Cells(0).Value))
-            Assert.Equal("1", CStr(filas(0).Cells("Idprod").Value))
-            Assert.Equal("9381", CStr(filas(0).Cells("OrdCli").Value))
-            Assert.Equal("1", CStr(filas(0).Cells("idAlmacen").Value))
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    AbreConPedido(frm, "")
+                    Using elige As Timer = EligeEnBusqueda("9381", avisos)
+                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.Empty(avisos)
+                    Assert.Equal("9381", CType(Campo(frm, "TxtNoPedido"), TextBox).Text)
+                    Assert.Equal("100.00", CType(Campo(frm, "TxtNeto"), TextBox).Text)
+                    Assert.Equal("116.00", CType(Campo(frm, "TxtTotal"), TextBox).Text)
+                    Assert.Equal("C001", CType(Campo(frm, "TxtCodigo"), TextBox).Text.Trim)
+                    Assert.Equal("EN VENTAS 9382", CType(Campo(frm, "LblEdo"), Label).Text)
+                    Dim dgv As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+                    Dim filas = dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+                    Assert.Single(filas)
+                    Assert.Equal("PT001", CStr(filas(0).Cells(0).Value))
+                    Assert.Equal("116.00", CStr(filas(0).Cells("Column8").Value))
+                    Assert.Equal("15/06/2030", CStr(filas(0).Cells("Column10").Value))
+                    Assert.Equal("1", CStr(filas(0).Cells("Idprod").Value))
+                    Assert.Equal("9381", CStr(filas(0).Cells("OrdCli").Value))
+                    Assert.Equal("1", CStr(filas(0).Cells("idAlmacen").Value))
+                End Sub)
+            End Sub)
         Finally
-            t.Stop()
-            frm.Close()
             BorraPedido(9381)
             BorraPedido(9383)
             Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE='Calle 9381'")
@@ -275,7 +307,7 @@ Public Class VentasLiberacionTests
             Assert.Equal(1, CInt(Sql("SELECT CCANCELADO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9384).Rows(0)(0)))
             Dim seg As DataRow = Sql("SELECT estado, observacio FROM seguimiento WHERE cfolio=@p0", 9384).Rows(0)
             Assert.Equal({9, 9385}, {CInt(seg(0)), CInt(seg(1))})
-            Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=9", 9384).Rows.Count)
+            Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=9 AND tipodoc='P' AND partida=1", 9384).Rows.Count)
         Finally
             t.Stop()
             frm.Close()
@@ -355,7 +387,7 @@ Public Class VentasLiberacionTests
             Pausa(0.5)
             Assert.True(buzon.Recibido)
             Assert.Contains("Se ha solicitado la suspención del pedido", avisos)
-            Dim log As DataRow = Sql("SELECT estado, observacio FROM seguimientolog WHERE cfolio=@p0", 9386).Rows(0)
+            Dim log As DataRow = Sql("SELECT estado, observacio FROM seguimientolog WHERE cfolio=@p0 AND tipodoc='P' AND partida=1", 9386).Rows(0)
             Assert.Equal({9388, 9387}, {CInt(log(0)), CInt(log(1))})
         Finally
             t.Stop()
@@ -395,9 +427,9 @@ Public Class VentasLiberacionTests
         SiembraPedido(folio, 0, 0)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0", folio)
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA, COBSERVAMOV) " &
-            "VALUES (@p0, @p1, 2, 1, 1, 1, 100, 100, 16, 0, 116, @p2, '')", folio + 1, folio, Today)
+            "VALUES (@p0, @p1, 2, 1, 2.5, 2.5, 40, 100, 16, 0, 116, @p2, '')", folio + 1, folio, Today)
         Sql("UPDATE admMovimientos SET CAFECTAEXISTENCIA=3, CIDALMACEN=9389 WHERE CIDDOCUMENTO=@p0", folio)
-        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=2 WHERE CIDDOCUMENTO=@p0", folio)
+        Sql("UPDATE admDocumentos SET CUNIDADESPENDIENTES=3.5 WHERE CIDDOCUMENTO=@p0", folio)
         Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, 'Calle 9389', 'Centro')")
         Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 1, 9389, 50)")
         Sql("INSERT INTO Estruc_Producto (codigo, idprodu01, n_optimo) VALUES ('E-9389', 1, 1)")
@@ -420,8 +452,9 @@ Public Class VentasLiberacionTests
         BorraPedido(folio)
     End Sub
 
-    ' Embarque: con la contraseña equivocada no hace nada; con la buena (cliente con crédito) envía el aviso
-    ' de la operación 29 y deja el pedido en el estado 14, marcado en admDocumentos.
+    ' Desde el menú, Embarque: con la contraseña equivocada no hace nada; con la buena (cliente con crédito) en
+    ' un pedido de dos partidas sin fechas del cliente, guarda la fecha de cada partida, envía el aviso de la
+    ' operación 29 y deja cada partida en el estado 14 (tipodoc 'P'), marcado en admDocumentos.
     <Fact>
     Public Sub LiberacionEnviaElPedidoAEmbarques()
         AbreEmpresaDemo()
@@ -431,69 +464,76 @@ Public Class VentasLiberacionTests
         Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
         Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=1000000 WHERE CIDCLIENTEPROVEEDOR=1")
         Dim avisos As New List(Of String)
-        Dim t As Timer = CierraAvisos(avisos)
-        Dim frm As New FrmVts01
         Try
-            AbreConPedido(frm, "9390")
-            Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
-            ' el usuario pasa a la contraseña (el LostFocus del folio vuelve a cargar el pedido)
-            CType(Campo(frm, "txtPwd"), TextBox).Focus()
-            Pausa(0.3)
-            CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
-            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-            Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9390).Rows)
-            Assert.False(buzon.Recibido)
-            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
-            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-            Pausa(0.5)
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    AbreConPedido(frm, "9390")
+                    Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+                    ' el usuario pasa a la contraseña (el LostFocus del folio vuelve a cargar el pedido)
+                    CType(Campo(frm, "txtPwd"), TextBox).Focus()
+                    Pausa(0.3)
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9390).Rows)
+                    Assert.False(buzon.Recibido)
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                    Assert.Equal(Sql("SELECT clave FROM tblconceptostk WHERE ident=14 AND ctipodoc=10").Rows(0)(0).ToString.Trim, CType(Campo(frm, "LblEdo"), Label).Text)
+                End Sub)
+            End Sub)
             Assert.Empty(avisos)
             Assert.True(buzon.Recibido)
-            Assert.Equal(14, CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9390).Rows(0)(0)))
+            Assert.Equal({9390, 9391}, Sql("SELECT cidmovim01 FROM fecha_cliente WHERE cfolio=@p0 AND tipo=1 ORDER BY cidmovim01", 9390).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+            Assert.Equal({"14:1", "14:2"}, Sql("SELECT estado, partida FROM seguimiento WHERE cfolio=@p0 AND tipodoc='P' ORDER BY partida", 9390).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
             Dim doc As DataRow = Sql("SELECT CIMPORTEEXTRA1, CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9390).Rows(0)
             Assert.Equal({1, 1}, {CInt(doc(0)), CInt(doc(1))})
-            Assert.Equal(Sql("SELECT clave FROM tblconceptostk WHERE ident=14 AND ctipodoc=10").Rows(0)(0).ToString.Trim, CType(Campo(frm, "LblEdo"), Label).Text)
         Finally
-            t.Stop()
-            frm.Close()
             Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=14 AND ctipodoc=10")
             BorraPedidoDeDosPartidas(9390, 29)
         End Try
     End Sub
-    ' Producir: con la contraseña equivocada no hace nada; con la buena (las partidas ya tienen fecha del
-    ' cliente) avisa y envía por correo el pase a explosión de materiales, deja el pedido en el estado 1 y
-    ' quita su marca de crédito en admDocumentos.
+    ' Desde el menú, Producir: con la contraseña equivocada no hace nada; con la buena, en un pedido de dos
+    ' partidas sin fechas del cliente, guarda la fecha de cada partida, avisa con el código, la descripción y
+    ' la cantidad de las dos, envía por correo el pase a explosión de materiales, deja cada partida en el
+    ' estado 1 (tipodoc 'P', su partida, en seguimiento y en la bitácora) y quita la marca de crédito.
     <Fact>
     Public Sub LiberacionMandaAProducirElPedido()
         AbreEmpresaDemo()
         Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9392, 4)
         Sql("UPDATE admDocumentos SET CIMPORTEEXTRA1=1 WHERE CIDDOCUMENTO=@p0", 9392)
-        Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc, fechaplan, movplan, tipo) VALUES (9392, 9392, @p0, 0, @p0, 0, 0), (9392, 9393, @p0, 0, @p0, 0, 0)", Today)
         Dim concepto As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident=1 AND ctipodoc=10").Rows.Count = 0
         If concepto Then SiembraEstado(1, "EN EXPLOSION", 10)
         Dim avisos As New List(Of String)
-        Dim t As Timer = CierraAvisos(avisos)
-        Dim frm As New FrmVts01
         Try
-            AbreConPedido(frm, "9392")
-            Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
-            CType(Campo(frm, "txtPwd"), TextBox).Focus()
-            Pausa(0.3)
-            CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
-            Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
-            Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)
-            Assert.False(buzon.Recibido)
-            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
-            Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
-            Pausa(0.5)
-            Assert.Single(avisos, Function(a) a.StartsWith("El pedido: 9392 se envio al area"))
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    AbreConPedido(frm, "9392")
+                    Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+                    CType(Campo(frm, "txtPwd"), TextBox).Focus()
+                    Pausa(0.3)
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
+                    Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
+                    Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)
+                    Assert.False(buzon.Recibido)
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                End Sub)
+            End Sub)
+            Dim aviso As String = Assert.Single(avisos, Function(a) a.StartsWith("El pedido: 9392 se envio al area"))
+            Assert.Equal(2, aviso.Split({"PT001"}, StringSplitOptions.None).Length - 1)
+            Assert.Contains("2.50", aviso)
             Assert.True(buzon.Recibido)
-            Assert.Equal(1, CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows(0)(0)))
+            Assert.Equal({9392, 9393}, Sql("SELECT cidmovim01 FROM fecha_cliente WHERE cfolio=@p0 AND cfechaex01=@p1 ORDER BY cidmovim01", 9392, Today).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+            For Each tabla In {"seguimiento", "seguimientolog"}
+                Dim seg As DataTable = Sql("SELECT estado, partida FROM " & tabla & " WHERE cfolio=@p0 AND tipodoc='P' ORDER BY partida", 9392)
+                Assert.Equal({"1:1", "1:2"}, seg.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+            Next
             Dim doc As DataRow = Sql("SELECT CIMPORTEEXTRA1, CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9392).Rows(0)
             Assert.Equal({0, 1}, {CInt(doc(0)), CInt(doc(1))})
         Finally
-            t.Stop()
-            frm.Close()
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
             BorraPedidoDeDosPartidas(9392, 4)
         End Try

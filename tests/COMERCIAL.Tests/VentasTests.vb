@@ -125,8 +125,9 @@ Public Class VentasTests
         Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9182)
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=10", 9915)
     End Sub
-    ' En modo "No. Folio" Consultar queda habilitado; un folio que no existe deja otra vez el panel
-    ' del folio para teclear otro, y el pedido 9183 muestra su bitácora con el cliente del pedido.
+    ' Desde el menú (Estado de Pedidos), en modo "No. Folio": un folio que no existe avisa y deja la pantalla
+    ' utilizable (Consultar, Salir y el panel del folio) para teclear otro, y el pedido 9183 muestra su
+    ' bitácora con el cliente del pedido.
     <Fact>
     Public Sub EstadoDePedidosConsultaElFolioTecleado()
         AbreEmpresaDemo()
@@ -134,40 +135,49 @@ Public Class VentasTests
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9183)
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV')", 9183, Today)
         Sql("INSERT INTO seguimientolog (cfolio, estado, depto, fecha, tipodoc, serie, partida) VALUES (@p0, 15, 'Tesoreria', @p1, 'P', '', 1)", 9183, Now)
-        Dim frm As New FrmGen05
+        Dim avisos As New List(Of String)
         Try
-            frm.Show()
-            Pausa(2)
-            Dim trabajo As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker)
-            CType(Campo(frm, "rbNF"), RadioButton).Checked = True
-            Assert.True(CType(Campo(frm, "tstConsultar"), ToolStripButton).Enabled)
-            CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
-            For Each folio As String In {"9189", "9183"}
-                CType(Campo(frm, "txtFFolio"), TextBox).Text = folio
-                Llama(frm, "tstConsultar_Click", frm, EventArgs.Empty)
-                Espera(Function() Not trabajo.IsBusy)
+            EnLaOpcion(Of FrmGen05)("M10002", avisos, Sub(frm)
+                Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
                 Pausa(1)
-                If folio = "9189" Then Assert.True(CType(Campo(frm, "Panel2"), Panel).Enabled)
-            Next
-            Dim dgv As DataGridView = CType(Campo(frm, "dgvRepFolio"), DataGridView)
-            Assert.Equal(1, dgv.RowCount)
-            Assert.Equal("CLIENTE DEMO SA DE CV", CStr(dgv.Rows(0).Cells("DataGridViewTextBoxColumn15").Value).Trim)
+                Dim trabajo As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker)
+                Dim consultar As ToolStripButton = CType(Campo(frm, "tstConsultar"), ToolStripButton)
+                CType(Campo(frm, "rbNF"), RadioButton).Checked = True
+                Assert.True(consultar.Enabled)
+                CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
+                For Each folio As String In {"9189", "9183"}
+                    CType(Campo(frm, "txtFFolio"), TextBox).Text = folio
+                    Llama(frm, "tstConsultar_Click", frm, EventArgs.Empty)
+                    Espera(Function() Not trabajo.IsBusy)
+                    Pausa(1)
+                    If folio = "9189" Then
+                        Assert.Equal("Registro no encontrado", CType(Campo(frm, "lblMensajes"), Label).Text)
+                        For Each boton In {consultar, CType(Campo(frm, "tstSalir"), ToolStripButton)}
+                            Assert.True(boton.Enabled AndAlso boton.Owner.Enabled, boton.Name)
+                        Next
+                        Assert.True(CType(Campo(frm, "Panel2"), Panel).Enabled)
+                    End If
+                Next
+                Dim dgv As DataGridView = CType(Campo(frm, "dgvRepFolio"), DataGridView)
+                Assert.Equal(1, dgv.RowCount)
+                Assert.Equal("CLIENTE DEMO SA DE CV", CStr(dgv.Rows(0).Cells("DataGridViewTextBoxColumn15").Value).Trim)
+            End Sub)
         Finally
-            frm.Close()
             Sql("DELETE FROM seguimientolog WHERE cfolio=@p0", 9183)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9183)
         End Try
     End Sub
 
-    ' Calendario de producción: el pedido 9420 (Enter) ofrece sus productos planeados; al elegir
-    ' PT001 de la orden 0001 la rejilla muestra sus dos secciones y la forma queda utilizable.
+    ' Calendario de producción: el pedido 9420 (Enter) ofrece su producto planeado una vez aunque tenga dos
+    ' secciones; al elegir PT001 de la orden A01 (identificador de una letra) la rejilla muestra sus dos
+    ' secciones y la forma queda utilizable.
     <Fact>
     Public Sub CalendarioMuestraLasSeccionesDelProductoDelPedido()
         AbreEmpresaDemo()
         Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9420)
         For Each seccion In {1, 2}
             Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, padre, codigo, idprodu01, cnombrep01, seccion, finicial, tinicial, ffinal, tfinal, sufijo, cfechaex01, estado, cancel_vir) " &
-                "VALUES (@p0, '0001', '', 'P', '0', 'PT001', 1, 'PRODUCTO TERMINADO UNO', @p1, @p2, 1, @p2, 2, @p1, @p2, 0, 0)", 9420, seccion, New Date(2030, 6, seccion))
+                "VALUES (@p0, 'A01', '', 'P', '0', 'PT001', 1, 'PRODUCTO TERMINADO UNO', @p1, @p2, 1, @p2, 2, @p1, @p2, 0, 0)", 9420, seccion, New Date(2030, 6, seccion))
         Next
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
@@ -180,6 +190,7 @@ Public Class VentasTests
                             Llama(frm, "txtPedido_KeyDown", frm, New KeyEventArgs(Keys.Enter))
                             Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
                             Pausa(0.5)
+                            Assert.Equal({"Seleccione una opción.", "PT001A01"}, CType(Campo(frm, "cbOrdenProd"), ComboBox).Items.Cast(Of DataRowView).Select(Function(r) CStr(r("producto")).Trim).ToArray())
                             CType(Campo(frm, "cbOrdenProd"), ComboBox).SelectedIndex = 1
                             Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
                             Pausa(0.5)
@@ -223,54 +234,64 @@ Public Class VentasTests
         Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE=@p0", "Calle " & folio)
     End Sub
 
+    ' Desde el menú (Facturación): "Facturar" muestra la factura del embarque en su panel, "Guardar" la da de alta
+    ' con el SDK y marca la partida del embarque, y el Salir del panel vuelve a la lista (ya sin el embarque)
+    ' con el Salir de la pantalla habilitado.
     <Fact>
     Public Sub FacturaDelEmbarqueSeDaDeAltaEnElHost()
         AbreEmpresaDemo()
         SiembraEmbarque(9201)
         Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=4").Rows(0)(0)
         Dim avisos As New List(Of String)
-        Dim t As Timer = CierraAvisos(avisos)
+        Dim folio As String = ""
         Try
             EnCulturaMx(Sub()
-                OdbConnection.tipoMovimiento = "Facturas"
-                Dim frm As New FrmVts07
-                frm.Show()
-                Pausa(2)
-                Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
-                Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9201")
-                Assert.Equal("Torton", CStr(fila.Cells("Column14").Value))
-                fila.Cells("Column4").Value = True
-                Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
-                Pausa(3)
-                Assert.Equal("C001", CType(Campo(frm, "txtCodCli"), TextBox).Text)
-                Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
-                Assert.Equal(1, partidas.RowCount)
-                Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
-                Assert.Equal(100.0, CDbl(partidas.Item("precio", 0).Value))
-                Dim folio As String = CType(Campo(frm, "lblFolio"), Label).Text
-                Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
-                Pausa(1)
-                Assert.Contains("El registro se grabo correctamente", avisos)
-
-                Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
-                Assert.Equal(1, factura.Rows.Count)
-                Assert.Equal(1, CInt(factura.Rows(0)(0)))
-                Assert.Equal(5, CInt(factura.Rows(0)(1)))
-                Assert.Equal(9201, CInt(factura.Rows(0)(3)))
-                ' la partida del embarque apunta al movimiento que la facturó y el pedido ya no tiene pendientes
-                Assert.Equal(CInt(factura.Rows(0)(2)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9201).Rows(0)(0)))
-                Assert.Equal(0, CInt(Sql("SELECT CUNIDADESPENDIENTES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9201).Rows(0)(0)))
-                frm.Close()
+                EnLaOpcion(Of FrmVts07)("M50005", avisos, Sub(frm)
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                    Pausa(1)
+                    Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
+                    Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9201")
+                    Assert.Equal("Torton", CStr(fila.Cells("Column14").Value))
+                    fila.Cells("Column4").Value = True
+                    Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                    Pausa(3)
+                    Dim documento As Panel = CType(Campo(frm, "Panel3"), Panel)
+                    Dim salir As ToolStripButton = CType(Campo(frm, "tsbSalir"), ToolStripButton)
+                    Assert.True(documento.Visible)
+                    Assert.Equal("C001", CType(Campo(frm, "txtCodCli"), TextBox).Text)
+                    Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
+                    Assert.Equal(1, partidas.RowCount)
+                    Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
+                    Assert.Equal(100.0, CDbl(partidas.Item("precio", 0).Value))
+                    folio = CType(Campo(frm, "lblFolio"), Label).Text
+                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    Pausa(1)
+                    Assert.Contains("El registro se grabo correctamente", avisos)
+                    Llama(frm, "PictureBox4_Click", frm, EventArgs.Empty)
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                    Pausa(1)
+                    Assert.False(documento.Visible)
+                    Assert.True(salir.Enabled)
+                    Assert.DoesNotContain("9201", dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Cfolio").Value)))
+                End Sub)
             End Sub)
+            Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
+            Assert.Equal(1, factura.Rows.Count)
+            Assert.Equal(1, CInt(factura.Rows(0)(0)))
+            Assert.Equal(5, CInt(factura.Rows(0)(1)))
+            Assert.Equal(9201, CInt(factura.Rows(0)(3)))
+            ' la partida del embarque apunta al movimiento que la facturó y el pedido ya no tiene pendientes
+            Assert.Equal(CInt(factura.Rows(0)(2)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9201).Rows(0)(0)))
+            Assert.Equal(0, CInt(Sql("SELECT CUNIDADESPENDIENTES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9201).Rows(0)(0)))
         Finally
-            t.Stop()
             BorraEmbarque(9201)
             Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=4", noFolio)
         End Try
     End Sub
 
-    ' En modo "Remisiones" la forma lista los conceptos del documento modelo 6 (Remisión), arma la
-    ' remisión del embarque con el folio siguiente de ese concepto y Guardar la da de alta en el host.
+    ' Desde el menú (Elaboración de Remisiones) la forma lista los conceptos del documento modelo 6 (Remisión),
+    ' arma la remisión del embarque con el folio siguiente de ese concepto y Guardar la da de alta en el host
+    ' con el cliente y el precio de la partida.
     <Fact>
     Public Sub RemisionDelEmbarqueSeArmaConElFolioDelConcepto()
         AbreEmpresaDemo()
@@ -278,36 +299,34 @@ Public Class VentasTests
         Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=5").Rows(0)(0)
         Dim esperado As Double = CDbl(Sql("SELECT CASE WHEN COALESCE(MAX(D.CFOLIO), 0) > MAX(C.CNOFOLIO) THEN COALESCE(MAX(D.CFOLIO), 0) ELSE MAX(C.CNOFOLIO) END FROM admConceptos C LEFT JOIN admDocumentos D ON D.CIDCONCEPTODOCUMENTO=C.CIDCONCEPTODOCUMENTO WHERE C.CIDCONCEPTODOCUMENTO=5").Rows(0)(0)) + 1
         Dim avisos As New List(Of String)
-        Dim t As Timer = CierraAvisos(avisos)
         Try
             EnCulturaMx(Sub()
-                            OdbConnection.tipoMovimiento = "Remisiones"
-                            Dim frm As New FrmVts07
-                            frm.Show()
-                            Pausa(2)
-                            Assert.Equal("Remisión", CType(Campo(frm, "cmbTipo"), ComboBox).Text)
-                            Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
-                            dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9402").Cells("Column4").Value = True
-                            Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
-                            Pausa(3)
-                            Assert.StartsWith("Fecha Remisión", CType(Campo(frm, "bdi"), Label).Text)
-                            Assert.Equal(esperado, CDbl(CType(Campo(frm, "lblFolio"), Label).Text))
-                            Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
-                            Assert.Equal(1, partidas.RowCount)
-                            Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
-                            Assert.Empty(avisos)
-                            Assert.True(CType(Campo(frm, "TsbGuardar"), ToolStripButton).Enabled)
-                            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
-                            Pausa(1)
-                            Assert.Contains("El registro se grabo correctamente", avisos)
-                            frm.Close()
-                        End Sub)
-            Dim remision As DataTable = Sql("SELECT M8.CFOLIO, M10.CUNIDADES FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=5 AND M10.CIDMOVTOORIGEN=@p0", 9402)
+                EnLaOpcion(Of FrmVts07)("M10007", avisos, Sub(frm)
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                    Pausa(1)
+                    Assert.Equal("Remisión", CType(Campo(frm, "cmbTipo"), ComboBox).Text)
+                    Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
+                    dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9402").Cells("Column4").Value = True
+                    Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                    Pausa(3)
+                    Assert.StartsWith("Fecha Remisión", CType(Campo(frm, "bdi"), Label).Text)
+                    Assert.Equal(esperado, CDbl(CType(Campo(frm, "lblFolio"), Label).Text))
+                    Dim partidas As DataGridView = CType(Campo(frm, "dgvDocumento"), DataGridView)
+                    Assert.Equal(1, partidas.RowCount)
+                    Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
+                    Assert.Empty(avisos)
+                    Assert.True(CType(Campo(frm, "TsbGuardar"), ToolStripButton).Enabled)
+                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    Pausa(1)
+                    Assert.Contains("El registro se grabo correctamente", avisos)
+                End Sub)
+            End Sub)
+            Dim remision As DataTable = Sql("SELECT M8.CFOLIO, M10.CUNIDADES, M8.CIDCLIENTEPROVEEDOR, M10.CPRECIO FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=5 AND M10.CIDMOVTOORIGEN=@p0", 9402)
             Assert.Equal(1, remision.Rows.Count)
             Assert.Equal(esperado, CDbl(remision.Rows(0)(0)))
             Assert.Equal(5, CInt(remision.Rows(0)(1)))
+            Assert.Equal({1.0, 100.0}, {CDbl(remision.Rows(0)(2)), CDbl(remision.Rows(0)(3))})
         Finally
-            t.Stop()
             OdbConnection.tipoMovimiento = "Facturas"
             BorraEmbarque(9402)
             Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=5", noFolio)
@@ -345,7 +364,14 @@ Public Class VentasTests
         AddHandler CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() recargo = True
         Dim entregas As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker3"), ComponentModel.BackgroundWorker)
         Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
-        Assert.Equal(CStr(folio), CStr(CType(Campo(frm, "dgvPedidos"), DataGridView).CurrentRow.Cells("folioP").Value))
+        ' Con otros pedidos pendientes, el usuario elige el sembrado en la lista (por su folio).
+        Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
+        If CStr(pedidos.CurrentRow.Cells("folioP").Value) <> CStr(folio) Then
+            recargo = False
+            pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("folioP").Value) = CStr(folio)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
+        End If
+        Assert.Equal(CStr(folio), CStr(pedidos.CurrentRow.Cells("folioP").Value))
         Return frm
     End Function
 

@@ -580,8 +580,11 @@ Public Class AlmacenTests
                         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9480")
                         Sql("DELETE FROM planea_produccion WHERE orden=9480")
                         Sql("DELETE FROM acumuladolotestk WHERE lote IN ('LT-9480', 'LT-9481')")
+                        Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO=1 AND CIDALMACEN=1")
                     End Sub
         borra()
+        ' La existencia del sistema administrativo es la de las dos partidas de la entrada (5 + 3).
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CTIPOEXISTENCIA, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 1, 1, 1, 8)")
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDCONCEPTODOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CTEXTOEXTRA1) VALUES (9480, 1, 32, 9480, @p0, '9480->OP')", Date.Today)
         For Each m In {New Object() {9480, 5, "LT-9480"}, New Object() {9481, 3, "LT-9481"}}

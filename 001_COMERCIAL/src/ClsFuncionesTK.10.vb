@@ -13,12 +13,12 @@ Partial Public Class ClsFuncionesTK
 
         For x As Integer = 0 To dtMp.Rows.Count - 1
 
-            Select Case dtMp(x).Item("macodi")
+            Select Case dtMp(x).Item(0)
 
                 ' Option Compare Text makes this match case-insensitive; only the first matching
                 ' row counts.
                 Case codigo
-                    valor += CDbl(dtMp(x).Item("maabon"))
+                    valor += CDbl(dtMp(x).Item(2))
                     resultado = 1
 
                     pos = x

@@ -100,9 +100,7 @@ Partial Public Class FrmCos01
             Else
                 dtProducto = ICLSdevuelveDts.DevuelveDTS("CIDPRODUCTO as CIDPRODU01,CCODIGOPRODUCTO as Ccodigop01,CNOMBREPRODUCTO as Cnombrep01,CDESPLIEGUE as Cdesplie01,CCOSTOESTANDAR as ccostoes01", "admProductos M5 INNER JOIN admUnidadesMedidaPeso M26 ON  M5.CIDUNIDADBASE = M26.cidunidad", "").Tables(0)
             End If
-            ' CInt rounds the quantity to the nearest even integer on ties, so 2.5 becomes 2. The
-            ' Costos call below gets the unrounded CDbl value instead.
-            dtEstruc = IClsFuncionesTK.EstructuraProducto(idProd, CInt(txtCantidad.Text), por, iIdMolde)
+            dtEstruc = IClsFuncionesTK.EstructuraProducto(idProd, CDbl(txtCantidad.Text), por, iIdMolde)
             ' Return codes are 0 when the grids are filled, 1 when the structure has no rows and 2
             ' when Costos reports 1. Any exception shows its message and returns the code set so
             ' far.
@@ -167,8 +165,8 @@ Partial Public Class FrmCos01
                 Next
 
                 dgvMO.Rows.Clear()
+                listaProc1 = IClsFuncionesTK._listaProc
                 For x As Integer = 0 To IClsFuncionesTK._listaProc.Count - 3 Step 1
-                    listaProc1 = IClsFuncionesTK._listaProc
                     Dim cant As Integer = 0
                     ' An empty grid always gets the first process added directly, because the
                     ' duplicate scan below needs existing rows.

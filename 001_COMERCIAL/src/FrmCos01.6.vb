@@ -87,8 +87,8 @@ Partial Public Class FrmCos01
             ' This becomes "=F<raw-material row>+F<packaging row>", for example "=F20+F30", once
             ' the second part is appended below.
             costoDirec = costoDirec & "=F" & renExcel & "+"
-            j = 30
-            renExcel += 1
+            j = 1
+            renExcel += 2
             encabezado(dgvEmpaque, j, Hoja, lblMatEmp.Text, 2)
             renExcel += 1
             NumInicio = renExcel

@@ -41,7 +41,7 @@ Partial Public Class FrmCos01
         Dim cantidad1 As Double, Tcantidad As Double, leCostoMedida As Double
         Dim renglon As String, n As Integer
         dgvComodin.Rows.Clear()
-        ds = Me.ICLSdevuelveDts.DevuelveDTS("Codconcep,Nomconcep", "tblConcepGastosPrinovio", "WHERE estado=0 AND tipogasto=" & tipoGasto & "", 0)
+        ds = Me.ICLSdevuelveDts.DevuelveDTS("DISTINCT Codconcep,Nomconcep", "tblConcepGastosPrinovio", "WHERE estado=0 AND tipogasto=" & tipoGasto & "", 0)
         dtb = ds.Tables(0)
 
         For h = 0 To dtb.Rows.Count - 1
@@ -71,16 +71,16 @@ Partial Public Class FrmCos01
                         Else
                             dgvComodin.Item(2, n).Value = dtb1(Hh)("Factor").ToString.Trim
                         End If
-                        dgvComodin.Item(4, n).Value = FormatNumber(Tcantidad, txtDecimal.Text, , , )
-                        dgvComodin.Item(5, n).Value = FormatNumber(dtb1(Hh)("Montocosto"), txtDecimal.Text, , , )
+                        dgvComodin.Item(3, n).Value = FormatNumber(Tcantidad, txtDecimal.Text, , , )
+                        dgvComodin.Item(4, n).Value = FormatNumber(dgvComodin.Item(3, n).Value * dtb1(Hh)("Montocosto"), txtDecimal.Text, , , )
 
                         n = n + 1
                         Exit For
                     End If
                 Next
             Next i
-            ' encabezado moves colExcel forward by reference, so it is reset to 2 after each
-            ' block.
+            ' encabezado moves colExcel forward by reference, so it is reset after each block
+            ' to 1, the column MpMe writes the rows from.
             encabezado(dgvComodin, colExcel, Hoja, renglon, 3)
             renExcel += 1
             inicioRen = renExcel
@@ -89,7 +89,7 @@ Partial Public Class FrmCos01
             MpMe(dgvComodin, colExcel, inicioRen, Hoja, 2)
             ' Collects the E cell of each block as "E5+E9+…"; the trailing plus stays.
             costoProd1 &= "E" & renExcel & "+"
-            colExcel = 2
+            colExcel = 1
             renExcel = renExcel + 2
         Next h
 

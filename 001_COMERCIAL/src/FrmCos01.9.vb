@@ -45,7 +45,7 @@ Partial Public Class FrmCos01
         Dim dbTotalProceso As Double = 0
         Dim costoGastos As Double = 0
 
-        Dim dtProce As DataTable = ICLSdevuelveDts.DevuelveDTS("Codconcep,Nomconcep", "tblConcepGastosPrinovio", "WHERE estado=0 AND tipogasto=" & tipoGasto).Tables(0)
+        Dim dtProce As DataTable = ICLSdevuelveDts.DevuelveDTS("DISTINCT Codconcep,Nomconcep", "tblConcepGastosPrinovio", "WHERE estado=0 AND tipogasto=" & tipoGasto).Tables(0)
 
         For J As Integer = 0 To dtProce.Rows.Count - 1 Step 1
             Dim dtProc As DataTable = ICLSdevuelveDts.DevuelveDTS("tblcostosgraltk.Codcosto,tblcostosgraltk.nomcosto,procesos.clave,tbldetalleCostostk.porcentaje,tblcostosgraltk.Montocosto,cantidad,Factor,tblcostosgraltk.idcosto,nombre", "tblcostosgraltk INNER JOIN tbldetalleCostostk ON tblcostosgraltk.idcosto = tbldetalleCostostk.idcosto INNER JOIN procesos ON procesos.id_pross =tbldetalleCostostk.idproceso INNER JOIN tblConcepGastosPrinovio ON tbldetalleCostostk.idconcepto = tblConcepGastosPrinovio.idconcepto", "WHERE (" & cadena & ") AND tblcostosgraltk.estado=0" & " AND tblConcepGastosPrinovio.Codconcep ='" & dtProce.Rows(J)(0).ToString.Trim & "'").Tables(0)
@@ -56,7 +56,7 @@ Partial Public Class FrmCos01
                 dbValorActProc = 0
                 Dim existeProceso As Boolean
                 For L As Integer = 0 To dtProc.Rows.Count - 1 Step 1
-                    existeProceso = (dtProc.Rows(L)(0).ToString.Trim = IClsFuncionesTK._listaProc(K).DcveProceso)
+                    existeProceso = (dtProc.Rows(L)(2).ToString.Trim = IClsFuncionesTK._listaProc(K).DcveProceso)
 
                     If existeProceso Then
                         Dim dbHr1Prod As Double = IClsFuncionesTK._listaProc(indiceProc).Dprod_hr

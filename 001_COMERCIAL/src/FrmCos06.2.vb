@@ -50,7 +50,7 @@ Partial Public Class FrmCos06
                         End If
 
                         lstDgv(pos).Item(4, val).Value = FormatNumber((CDbl(FrmCos01.txtCantidad.Text) * 1 / acumuladoProductos), CInt(FrmCos01.txtDecimal.Text), TriState.UseDefault, TriState.UseDefault, TriState.True)
-                        lstDgv(pos).Item(5, val).Value = FormatNumber(lstDgv(pos).Item(3, val).Value * lstDgv(pos).Item(7, val).Value * dt(k)(6), CInt(FrmCos01.txtDecimal.Text), TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                        lstDgv(pos).Item(5, val).Value = FormatNumber(dt(k)(4) * lstDgv(pos).Item(4, val).Value, CInt(FrmCos01.txtDecimal.Text), TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                         val += 1
                         Exit For
                     End If

@@ -108,7 +108,7 @@ Partial Public Class FrmCos08
                 For ii As Integer = 0 To dtsdocs.Rows.Count - 1 ''contamos los movimientos de la orden
                     vCUnidades = 0
                     If dtsdocs.Rows.Count > 0 Then ''Validamos que hay más de 0 dtsdocs para no generar errores
-                        vCUnidades = FormatNumber(CDbl(dtsdocs(0)(3)), iNumDecimal)
+                        vCUnidades = FormatNumber(CDbl(dtsdocs(ii)(4)), iNumDecimal)
                         vFolio = dtsdocs(ii)(2)
                         vSerieDoc = dtsdocs(ii)(4)
                     End If
@@ -119,7 +119,7 @@ Partial Public Class FrmCos08
                     If rdbCosto.Checked = True Then ''Si es es el rdbCosto, el segunda operación depende del costo capturado (dtsdocs.Rows(ii)(1))
                         Sumatotal += FormatNumber(dtsdocs(ii)(1).ToString.Trim * vCUnidades, iNumDecimal)
                     Else
-                        Sumatotal += dtsdocs(ii)(3).ToString.Trim ''Se toma como la segunda operación, las unidades de almacen (Aquí en el código anterior dtsdocs.rows(ii)(3))
+                        Sumatotal += vCUnidades ''Se toma como la segunda operación, las unidades de almacen
                     End If
                 Next
 

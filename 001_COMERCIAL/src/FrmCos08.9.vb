@@ -64,6 +64,7 @@ Partial Public Class FrmCos08
 
     Private Sub FrmCos08_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         IClsConfiguraControl.InicializaForm(Me, "Prorrateo de gasto extra")
+        iNumDecimal = OdbConnection.iDecimalesUnidades
         For Each grb As GroupBox In crearLista(grb01, grb02, grb03)
             expanded.Add(True)
             grSize.Add(grb.Size)

@@ -922,7 +922,7 @@ Partial Class FrmCos08
         Me.cMP02.DataPropertyName = "nombrMC"
         DataGridViewCellStyle79.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.cMP02.DefaultCellStyle = DataGridViewCellStyle79
-        Me.cMP02.HeaderText = "Cantidad"
+        Me.cMP02.HeaderText = "Costo"
         Me.cMP02.Name = "cMP02"
         Me.cMP02.ReadOnly = True
         Me.cMP02.Width = 80
@@ -934,7 +934,7 @@ Partial Class FrmCos08
         DataGridViewCellStyle80.Format = "N3"
         DataGridViewCellStyle80.NullValue = Nothing
         Me.cMP03.DefaultCellStyle = DataGridViewCellStyle80
-        Me.cMP03.HeaderText = "Costo"
+        Me.cMP03.HeaderText = "Cantidad"
         Me.cMP03.Name = "cMP03"
         Me.cMP03.Width = 140
         '

@@ -268,82 +268,93 @@ Public Class CostosTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = @p0", 9740)
     End Sub
 
-    ' Estructura del producto 9744 (molde 9744, proceso P9744 con merma 5 %): materia prima 9745
-    ' (comp_mt 3, 0.5 por pieza, costo estándar 4) y empaque 9746 (comp_mt 6, 1 por pieza, 2).
+    ' Estructura del producto 9744 (molde 9744, 100 por hora, proceso P9744 con merma 5 %): materias
+    ' primas 9745 (0.5 por pieza, costo estándar 4) y 9747 (0.2, 10), empaque 9746 (1 por pieza, 2). El
+    ' centro CC9744 tiene dos procesos (P9744 y P9748) y en P9744 la luz LZ9744 a 45 por hora.
     Private Shared Sub SiembraEstructura()
         BorraEstructura()
         SiembraProducto(9744, "PT9744", "PRODUCTO COSTEADO")
         SiembraProducto(9745, "MP9745", "RESINA 9745")
         SiembraProducto(9746, "EM9746", "CAJA 9746")
+        SiembraProducto(9747, "MP9747", "PIGMENTO 9747")
         Sql("UPDATE admProductos SET CCOSTOESTANDAR = 4 WHERE CIDPRODUCTO = 9745")
         Sql("UPDATE admProductos SET CCOSTOESTANDAR = 2 WHERE CIDPRODUCTO = 9746")
-        Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('P9744', 'INYECCION 9744', 0.05)")
+        Sql("UPDATE admProductos SET CCOSTOESTANDAR = 10 WHERE CIDPRODUCTO = 9747")
+        Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('P9744', 'INYECCION 9744', 0.05), ('P9748', 'ENSAMBLE 9748', 0)")
         Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, n_cav) VALUES (9744, 'M9744', 'MOLDE 9744', 2)")
         Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq, nivel_maq, ciclo, p_hora) VALUES (9744, 9744, 'MAQ9744', 1, 30, 100)")
         Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) VALUES " &
             "('0', 'E9744', 'PT9744', 9744, 9744, 'INYECCION', 1, 2, 1, '1', 1, 'P9744', 1, 10, 12, 0), " &
             "('E9744', 'MP9745', 'MP9745', 9745, 0, 'RESINA', 0, 0, 3, '1', 0.5, 'P9744', 1, 0, 0, 0), " &
+            "('E9744', 'MP9747', 'MP9747', 9747, 0, 'PIGMENTO', 0, 0, 3, '1', 0.2, 'P9744', 1, 0, 0, 0), " &
             "('E9744', 'EM9746', 'EM9746', 9746, 0, 'CAJA', 0, 0, 6, '1', 1, 'P9744', 1, 0, 0, 0)")
+        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) SELECT 'CC9744', 'CENTRO 9744', id_pross, 1, 0, 0 FROM procesos WHERE clave IN ('P9744', 'P9748')")
+        Sql("INSERT INTO tblcostosgraltk (codcosto, nomcosto, idunidad, montocosto, estado, cantidad, factor) VALUES ('LZ9744', 'LUZ 9744', 0, 45, 0, 1, 1)")
+        Sql("INSERT INTO tbldetallecostostk (idcosto, idproceso, idconcepto, porcentaje) SELECT k.idcosto, p.id_pross, c.idconcepto, 100 FROM tblcostosgraltk k, procesos p INNER JOIN tblConcepGastosPrinovio c ON c.idproceso = p.id_pross WHERE k.codcosto = 'LZ9744' AND p.clave = 'P9744' AND c.codconcep = 'CC9744'")
     End Sub
 
     Private Shared Sub BorraEstructura()
-        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9744, 9745, 9746)")
+        Sql("DELETE FROM tbldetallecostostk WHERE idcosto IN (SELECT idcosto FROM tblcostosgraltk WHERE codcosto = 'LZ9744')")
+        Sql("DELETE FROM tblcostosgraltk WHERE codcosto = 'LZ9744'")
+        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9744, 9745, 9746, 9747)")
         Sql("DELETE FROM moldes_maquina WHERE cve_molde = 9744")
         Sql("DELETE FROM moldes WHERE id_molde = 9744")
-        Sql("DELETE FROM procesos WHERE clave = 'P9744'")
-        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9744, 9745, 9746)")
+        Sql("DELETE FROM procesos WHERE clave IN ('P9744', 'P9748')")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9744, 9745, 9746, 9747)")
     End Sub
 
-    ' Trabajo (Simulador): código tecleado, cantidad 100 por la tecla, Calcular: componentes,
-    ' materia prima y empaque salen de la estructura del producto; Afectar deja el costo como
-    ' costo estándar del producto (método de costeo 7).
+    Private Shared Function Renglon(grid As DataGridView, codigo As String) As DataGridViewRow
+        Return grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = codigo)
+    End Function
+
+    ' Trabajo (Simulador, desde el menú): código tecleado, cantidad 120.4 por la tecla, Calcular:
+    ' las dos materias primas con 5 % de merma (63.21 a 4 y 25.28 a 10) y 120.4 cajas a 2 dan 746.44;
+    ' 1.20 horas de luz a 45 (el centro de dos procesos cuenta una vez) suman 54: 800.44, que Afectar
+    ' deja como costo estándar del producto (método de costeo 7).
     <Fact>
     Public Sub SimuladorCalculaLaEstructuraDelProducto()
         AbreEmpresaDemo()
         SiembraEstructura()
+        Sql("UPDATE admProductos SET CMETODOCOSTEO = 7 WHERE CIDPRODUCTO = 9744")
         Dim avisos As New List(Of String)
-        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
+        EnLaOpcion(Of FrmCos01)("M60001", avisos, Sub(frm)
             NuevoConProducto(frm, "PT9744")
-            For Each c As Char In "100"
+            For Each c As Char In "120.4"
                 Llama(frm, "txtCantidad_KeyPress", frm.txtCantidad, New KeyPressEventArgs(c))
                 frm.txtCantidad.AppendText(c)
             Next
             frm.TsbCalcular.PerformClick()
-            Assert.Equal("PT9744", frm.txtCodigoP.Text)
-            Assert.Equal("100", frm.txtCantidad.Text)
             Assert.Equal("PT9744", frm.DgvComponentes.Rows(0).Cells(0).Value)
-            Assert.Equal("MP9745", frm.dgvMateriaPrima.Rows(0).Cells(0).Value)
-            Assert.Equal("EM9746", frm.dgvEmpaque.Rows(0).Cells(0).Value)
-            ' 100 piezas más 5 % de merma: 52.5 de resina a 4 y 100 cajas a 2.
-            Assert.Equal(410.0, CDbl(frm.txtCostoProd.Text))
-            Sql("UPDATE admProductos SET CMETODOCOSTEO = 7 WHERE CIDPRODUCTO = 9744")
+            Assert.Equal(252.84, CDbl(Renglon(frm.dgvMateriaPrima, "MP9745").Cells(5).Value))
+            Assert.Equal(252.8, CDbl(Renglon(frm.dgvMateriaPrima, "MP9747").Cells(5).Value))
+            Assert.Equal(240.8, CDbl(Renglon(frm.dgvEmpaque, "EM9746").Cells(5).Value))
+            Assert.Equal(800.44, CDbl(frm.txtCostoProd.Text))
             frm.tsbAfecta.PerformClick()
-        End Using
+        End Sub)
         Assert.Empty(avisos)
-        Assert.Equal(410.0, CDbl(Sql("SELECT CCOSTOESTANDAR FROM admProductos WHERE CIDPRODUCTO = 9744")(0)(0)))
+        Assert.Equal(800.44, CDbl(Sql("SELECT CCOSTOESTANDAR FROM admProductos WHERE CIDPRODUCTO = 9744")(0)(0)))
         BorraEstructura()
     End Sub
 
-    ' Trabajo (Simulador, Exportar): tras Calcular, Exportar escribe el libro con el producto, los
-    ' encabezados de cada bloque bajo su título y cada renglón de materia prima y empaque con su
-    ' importe (factor por costo); el costo directo y el de producción (con un centro de costo sin
-    ' gastos) dan los 410 de la pantalla.
+    ' Trabajo (Simulador, Exportar): tras Calcular 100, Exportar escribe el libro con el producto, cada
+    ' bloque con sus encabezados sobre sus renglones (el empaque ya no en AD), cada materia con su
+    ' importe (factor por costo) y el bloque del centro con sus horas y su importe (1 hora a 45); el
+    ' costo directo da 620 y el de producción los 665 de la pantalla.
     <Fact>
     Public Sub SimuladorExportaUnLibro()
         AbreEmpresaDemo()
         SiembraEstructura()
-        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
-        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) VALUES ('CC9744', 'CENTRO 9744', 0, 1, 0, 0)")
         Dim avisos As New List(Of String)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
             NuevoConProducto(frm, "PT9744")
             frm.txtCantidad.Text = "100"
             frm.TsbCalcular.PerformClick()
+            Assert.Equal(665.0, CDbl(frm.txtCostoProd.Text))
             frm.tsbExporta.PerformClick()
             Assert.Equal({"Componentes del Producto", "Materia Prima y Servicios"}, {frm.lblComponentes.Text, frm.lblMatPri.Text})
         End Using
-        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
         BorraEstructura()
         Assert.Empty(avisos)
         Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f))
@@ -351,24 +362,27 @@ Public Class CostosTests
             Dim hoja = xl.Worksheet(1)
             Assert.Equal("PT9744 --> PRODUCTO COSTEADO", hoja.Cell("D1").GetString())
             Assert.Equal("Materia Prima y Servicios", hoja.Cell("A3").GetString())
-            Assert.Equal({"Código", "Nombre", "Factor", "U. Medida", "Costo", "Importe M.P."}, Enumerable.Range(1, 6).Select(Function(c) hoja.Cell(5, c).GetString()).ToArray())
-            Assert.Equal("MP9745", hoja.Cell("A6").GetString())
-            Assert.Equal(210.0, hoja.Cell("F6").GetDouble())
+            Dim encabezados = Function(fila As Integer) Enumerable.Range(1, 6).Select(Function(c) hoja.Cell(fila, c).GetString()).ToArray()
+            Assert.Equal({"Código", "Nombre", "Factor", "U. Medida", "Costo", "Importe M.P."}, encabezados(5))
             Dim renglon = Function(texto As String) hoja.CellsUsed().First(Function(c) c.GetString() = texto).Address.RowNumber
-            Assert.Equal(410.0, hoja.Cell(renglon("Costo Directo"), 6).GetDouble())
-            Assert.Equal(410.0, hoja.Cell(renglon("Costo de Producción"), 6).GetDouble())
+            Assert.Equal(210.0, hoja.Cell(renglon("MP9745"), 6).GetDouble())
+            Assert.Equal(210.0, hoja.Cell(renglon("MP9747"), 6).GetDouble())
+            Assert.Equal(encabezados(5), encabezados(renglon("EM9746") - 1))
+            Dim luz As Integer = renglon("LZ9744 <<LUZ 9744>>")
+            Assert.Equal({"Horas Totales", "Importe Consumo"}, {hoja.Cell(luz - 1, 4).GetString(), hoja.Cell(luz - 1, 5).GetString()})
+            Assert.Equal({1.0, 45.0}, {hoja.Cell(luz, 4).GetDouble(), hoja.Cell(luz, 5).GetDouble()})
+            Assert.Equal(620.0, hoja.Cell(renglon("Costo Directo"), 6).GetDouble())
+            Assert.Equal(665.0, hoja.Cell(renglon("Costo de Producción"), 6).GetDouble())
         End Using
     End Sub
 
     ' Trabajo (Simulador, Hoj. Indirecto): sin procesos la condición no elige ninguno (antes la hoja
-    ' terminaba el programa); tras Calcular elige el proceso P9744 y FrmCos06 arma un grupo por
-    ' centro de costo activo con el producto y su cantidad.
+    ' terminaba el programa); tras Calcular 100 elige el proceso P9744 y FrmCos06 arma un solo grupo
+    ' para el centro de dos procesos, con el producto, su cantidad y la luz: 1 hora, 45.
     <Fact>
     Public Sub HojaDeIndirectosArmaUnGrupoPorCentro()
         AbreEmpresaDemo()
         SiembraEstructura()
-        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
-        Sql("INSERT INTO tblConcepGastosPrinovio (codconcep, nomconcep, idproceso, tipo, tipogasto, estado) SELECT 'CC9744', 'CENTRO 9744', id_pross, 1, 0, 0 FROM procesos WHERE clave = 'P9744'")
         Using nuevo As New FrmCos01
             Assert.Equal("1=0", nuevo.trataCad())
         End Using
@@ -384,43 +398,55 @@ Public Class CostosTests
             Assert.Equal("procesos.clave='P9744'", sim.trataCad())
             Using frm As New FrmCos06
                 frm.Show()
-                Dim textos As New List(Of String)
+                Dim controles As New List(Of Control)
                 Dim junta As Action(Of Control) = Nothing
                 junta = Sub(c As Control)
-                            textos.Add(c.Text)
+                            controles.Add(c)
                             For Each h As Control In c.Controls : junta(h) : Next
                         End Sub
                 junta(frm)
-                Assert.Contains("CC9744 CENTRO 9744", textos)
+                Dim grupo As Label = controles.OfType(Of Label).Single(Function(l) l.Text = "CC9744 CENTRO 9744")
+                Dim grid As DataGridView = grupo.Parent.Parent.Controls.OfType(Of DataGridView).Single()
+                Dim luz As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "LZ9744")
+                Assert.Equal({1.0, 45.0}, {CDbl(luz.Cells(4).Value), CDbl(luz.Cells(5).Value)})
             End Using
             sim.Close()
         End Using
         Assert.Empty(avisos)
-        Sql("DELETE FROM tblConcepGastosPrinovio WHERE codconcep = 'CC9744'")
         BorraEstructura()
     End Sub
 
     Private Shared Sub BorraOrdenesProrrateo()
+        For Each folio As DataRow In Sql("SELECT DISTINCT folio FROM tblprorrateoop WHERE ordprod IN ('9770->OP', '9771->OP')").Rows
+            BorraProrrateo(CInt(folio(0)))
+        Next
+        Sql("DELETE FROM tblmovcostos WHERE idmovim IN (9770, 9771)")
         Sql("DELETE FROM planea_produccion WHERE orden IN (9770, 9771)")
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771)")
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9770, 9771)")
-        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9770")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9770, 9771)")
     End Sub
 
-    ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770 y 9771 (10 piezas a 100 y a 300); con
-    ' el rango de folios de una a otra, Aceptar reparte 1000 por costo total: 250 y 750.
+    ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770 y 9771, cuyas entradas (folios 41 y 42)
+    ' son de 24.5 piezas a 20 y 60 a 12.5; con el rango de folios, Aceptar reparte 620 por costo total
+    ' (490 y 750): 245 y 375. Guardar del flete SV9771 deja el costo de cada entrada en 30 y 18.75 y
+    ' anota en la bitácora del prorrateo el costo anterior (20 y 12.5).
     <Fact>
     Public Sub ProrrateoReparteElImporteEntreLasOrdenesDelRango()
         AbreEmpresaDemo()
         BorraOrdenesProrrateo()
         SiembraProducto(9770, "PT9770", "PRODUCTO PRORRATEADO")
-        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, seriedoc, tipodoc, seccion, ent_prod, bcierrecos) VALUES ('0', 'O9770', 9770, 9770, '', '', 'OP', 1, 10, 0), ('0', 'O9771', 9770, 9771, '', '', 'OP', 1, 20, 0)")
-        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9770, 32, 10, 1, 1), (9771, 32, 10, 1, 1)")
-        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9770, 9770, 32, 9770, 10, 100, '9770->OP'), (9771, 9771, 32, 9770, 10, 300, '9771->OP')")
+        SiembraProducto(9771, "SV9771", "FLETE 9771")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, seriedoc, tipodoc, seccion, ent_prod, bcierrecos) VALUES ('0', 'O9770', 9770, 9770, '', '', 'OP', 1, 24.5, 0), ('0', 'O9771', 9770, 9771, '', '', 'OP', 1, 60, 0)")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9770, 32, 41, 1, 1), (9771, 32, 42, 1, 1)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9770, 9770, 32, 9770, 24.5, 20, '9770->OP'), (9771, 9771, 32, 9770, 60, 12.5, '9771->OP')")
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Dim avisos As New List(Of String)
-        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos08
-            frm.Show()
-            frm.txtImporte.Text = "1000"
+        EnLaOpcion(Of FrmCos08)("M60002", avisos, Sub(frm)
+            frm.TxtCodigo.Text = "SV9771"
+            frm.txtCodConcep.Text = "3"
+            frm.txtCodAlm.Text = "1"
+            frm.txtImporte.Text = "620"
             frm.tsbAgregar.PerformClick()
             frm.rdbFolio.Checked = True
             frm.cmbFolioInicio.SelectedItem = "9770->OP"
@@ -428,9 +454,13 @@ Public Class CostosTests
             frm.tsbAceptarMovEnl.PerformClick()
             Dim filas = frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).OrderBy(Function(f) CStr(f.Cells(0).Value)).ToList()
             Assert.Equal({"9770->OP", "9771->OP"}, filas.Select(Function(f) CStr(f.Cells(0).Value)).ToArray())
-            Assert.Equal({250.0, 750.0}, filas.Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
-        End Using
-        Assert.Empty(avisos)
+            Assert.Equal({24.5, 60.0}, filas.Select(Function(f) CDbl(f.Cells(2).Value)).ToArray())
+            Assert.Equal({245.0, 375.0}, filas.Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
+            frm.tsbGuardar.PerformClick()
+        End Sub)
+        Assert.Equal({"La operación se realizó de forma satisfactoria"}, avisos)
+        Assert.Equal({30D, 18.75D}, Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771) ORDER BY CIDMOVIMIENTO").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
+        Assert.Equal({20D, 12.5D}, Sql("SELECT costoant FROM tblprorrateoop WHERE ordprod IN ('9770->OP', '9771->OP') ORDER BY ordprod").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
         BorraOrdenesProrrateo()
     End Sub
 

@@ -120,9 +120,10 @@ CREATE VIEW tsql.sys_tables AS
   FROM pg_class c JOIN pg_namespace n ON n.oid = c.relnamespace
   WHERE n.nspname = current_schema() AND c.relkind IN ('r', 'p');
 
--- LTRIM/RTRIM of a number work on its text
+-- LTRIM/RTRIM/UPPER of a number work on its text
 CREATE FUNCTION tsql.ltrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
 CREATE FUNCTION tsql.rtrim(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
+CREATE FUNCTION tsql.upper(n numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT n::text';
 
 -- comparing a number or a date with a string converts the string (data type precedence): a number
 -- through tsql.num, a date as CONVERT without style

@@ -787,7 +787,8 @@ Public Class CostosTests
                             frm.ToolStripButton5.PerformClick()
                             Assert.Equal(2, frm.dgvProrrateo.Rows.Count)
                             Assert.Equal("CL9751", CStr(frm.dgvProrrateo.Item(0, 0).Value))
-                            Assert.Equal(300D, CDec(frm.dgvProrrateo.Item(9, 1).Value))
+                            ' Los dos renglones comparten idservic (el ORDER BY de la consulta): el de 300 se busca por su producto.
+                            Assert.Equal(300D, CDec(frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(1).Value) = 9757).Cells(9).Value))
                             frm.cmbMes.SelectedIndex = 10
                             frm.ToolStripButton5.PerformClick()
                             Assert.Equal(0, frm.dgvProrrateo.Rows.Count)

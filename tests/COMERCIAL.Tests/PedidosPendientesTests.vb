@@ -110,12 +110,17 @@ Public Class PedidosPendientesTests
                                      If f Is Nothing OrElse Not f.Visible Then Return
                                      dialogo.Stop()
                                      Dim g As DataGridView = f.DgvValores
-                                     columnas = String.Join(",", g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+                                     ' Las columnas de los valores salen de una consulta sin orden fijo: se listan en orden
+                                     ' alfabético entre la característica y el total, y cada una se busca por su valor.
+                                     Dim titulos As String() = g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray()
+                                     Array.Sort(titulos, 1, titulos.Length - 2)
+                                     columnas = String.Join(",", titulos)
                                      g(0, 0).Value = "Producto"
-                                     g(1, 0).Value = "3"
-                                     Llama(f, "DgvValores_CellEndEdit", g, New DataGridViewCellEventArgs(1, 0))
-                                     g(2, 0).Value = "2"
-                                     Llama(f, "DgvValores_CellEndEdit", g, New DataGridViewCellEventArgs(2, 0))
+                                     For Each valor In {Tuple.Create("ROJO", "3"), Tuple.Create("AZUL", "2")}
+                                         Dim columna As Integer = g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.HeaderText = valor.Item1).Index
+                                         g(columna, 0).Value = valor.Item2
+                                         Llama(f, "DgvValores_CellEndEdit", g, New DataGridViewCellEventArgs(columna, 0))
+                                     Next
                                      total = CStr(g(3, 0).Value)
                                      Llama(f, "ToolStripButton5_Click", f, EventArgs.Empty)
                                  End Sub
@@ -133,7 +138,7 @@ Public Class PedidosPendientesTests
                 f.ShowDialog()
                 f.Dispose()
                 Assert.True(avisos.Count = 0, String.Join("|", avisos))
-                Assert.Equal("COLOR9230,ROJO,AZUL,Total", columnas)
+                Assert.Equal("COLOR9230,AZUL,ROJO,Total", columnas)
                 Assert.Equal("5", total.Split("."c)(0))
             End Using
         Finally

@@ -475,7 +475,8 @@ Public Class PlaneacionTests
             CType(Campo(frm, "txtCodigoP"), TextBox).Text = "PT001"
             Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count > 0)
-            Assert.Equal({"9660-1", "9660-2"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).ToArray)
+            ' Los dos lotes son movimientos del mismo documento (la consulta ordena por documento): se comparan ordenados.
+            Assert.Equal({"9660-1", "9660-2"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).OrderBy(Function(l) l).ToArray)
             Assert.Equal("20.000", CType(Campo(frm, "txtELote"), TextBox).Text)
             CType(Campo(frm, "txtLote"), TextBox).Text = "9660-2"
             Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)

@@ -125,7 +125,9 @@ Public Class FrmPrincipal
 
     Private Sub FrmPrincipal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Sin sesión el programa termina; el cierre se difiere porque Mono no deja cerrar la forma dentro de Load.
-        If Not IniciaSesion() Then BeginInvoke(New MethodInvoker(AddressOf Close))
+        ' Una licencia rechazada pide Application.Exit, que en Mono ya desechó la forma: el programa termina sin mostrarla.
+        If Not IniciaSesion() AndAlso Not IsDisposed Then BeginInvoke(New MethodInvoker(AddressOf Close))
+        If IsDisposed Then WindowState = FormWindowState.Normal
     End Sub
 
     ''' <summary>

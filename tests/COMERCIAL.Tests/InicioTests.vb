@@ -62,6 +62,33 @@ Public Class InicioTests
         End Try
     End Sub
 
+    ' En AdminPAQ el inicio pasa por la licencia (Librerias.SL): sin AdminPAQ instalado avisa, la rechaza
+    ' (Application.Exit) y el programa termina sin otro aviso ni error, sin llegar al acceso.
+    <Fact>
+    Public Sub ElInicioEnAdminPaqTerminaEnSilencioSiLaLicenciaRechaza()
+        Dim tipos As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot
+        Dim habia As Microsoft.Win32.RegistryKey = tipos.OpenSubKey(".xlns\xl360sys")
+        Dim tipo As Object = habia?.GetValue("tipoSys")
+        ' La ventana nueva agrega su aviso de errores (ThreadException); al final queda el de antes.
+        Dim avisoDeErrores As FieldInfo = GetType(Application).GetField("ThreadException", BindingFlags.Static Or BindingFlags.NonPublic)
+        Dim antes As Object = avisoDeErrores.GetValue(Nothing)
+        tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", "AdminPAQ")
+        Dim avisos As New List(Of String)
+        Dim frm As New FrmPrincipal
+        Try
+            Using CierraAvisos(avisos)
+                frm.Show()
+                Pausa(0.5)
+            End Using
+            Assert.Equal({"No se encuentra instalado AdminPaq"}, avisos.ToArray())
+            Assert.True(frm.IsDisposed)
+        Finally
+            avisoDeErrores.SetValue(Nothing, antes)
+            If habia Is Nothing Then tipos.DeleteSubKeyTree(".xlns\xl360sys") Else tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", tipo)
+            OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        End Try
+    End Sub
+
     ' Una empresa nueva recibe de tblActualiza la configuración por omisión que leen las pantallas
     ' (lo que FrmGen08 guarda tal como abre), incluidas las tres filas de correo que FrmCng01 lee por posición.
     <Fact>

@@ -68,6 +68,8 @@ Public Class FrmGen001_Empresas
                 OdbConnection.CreaConnection(OdbConnection.sBaseDatos, OdbConnection.sTipoSistema)
                 dtsEnlaza = ClsCreaConnect.DevuelveDTS("CidEmpresa,Cnombree01,CrutaDatos,Crutares01", "Empresas", "WHERE CidEmpresa>1 ORDER BY Cnombree01")
             End If
+            ' Leída la lista, la conexión vuelve a la empresa abierta (si la hay), que sigue en uso si no se abre otra.
+            If FrmPrincipal.PRutaEmpresa <> "" Then OdbConnection.CreaConnection(FrmPrincipal.PRutaEmpresa, OdbConnection.sTipoSistema)
             bdsDatos.DataSource = dtsEnlaza.Tables(0)
             GrdEmpresas.DataSource = bdsDatos
             GrdEmpresas.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)

@@ -89,6 +89,28 @@ Public Class InicioTests
         End Try
     End Sub
 
+    ' Utilerías › Abrir empresa lista las empresas de la base general; Salir deja la empresa abierta
+    ' conectada y el menú con los permisos del usuario en ella.
+    <Fact>
+    Public Sub AbrirEmpresaYSalirDejaLaEmpresaAbiertaConSuMenu()
+        AbreEmpresaDemo()
+        OdbConnection.sBaseDatos = "CompacWAdmin"   ' la base general, como la deja el inicio
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of FrmGen001_Empresas)("M85006", avisos,
+                Sub(frm)
+                    Dim grd As DataGridView = CType(Campo(frm, "GrdEmpresas"), DataGridView)
+                    Assert.Contains("EMPRESA DEMO SA DE CV", grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Cnombree01").Value.ToString.Trim))
+                    Llama(frm, "ToolStripButton6_Click", frm, EventArgs.Empty)
+                End Sub)
+        Finally
+            OdbConnection.sBaseDatos = "adEmpresaDemo"
+        End Try
+        Assert.Empty(avisos)
+        Assert.Contains("Initial Catalog=adEmpresaDemo", OdbConnection.SQLConnection.ConnectionString)
+        Assert.True(Principal.tsmPrincipal.Items.Item("M85000").Enabled)
+    End Sub
+
     ' Una empresa nueva recibe de tblActualiza la configuración por omisión que leen las pantallas
     ' (lo que FrmGen08 guarda tal como abre), incluidas las tres filas de correo que FrmCng01 lee por posición.
     <Fact>

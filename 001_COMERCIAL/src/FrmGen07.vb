@@ -175,13 +175,6 @@ Public Class FrmGen07
                 End If
 
                 Dim sseg As String = ValorFoxPro(chkSSL.Checked)
-                If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-                  If sseg = ".T." Then
-                    sseg = "1"
-                  Else
-                    sseg = "0"
-                  End If
-                End If
 
                 IClsManttoTablas.operacion("INSERT INTO tbl00001tk(Paterno,Materno,Nombre,Clave,Totalopc,Acceso,Seg,Depto_req,email,autoproces,Clavec, Servsmtp, Puerto, Seguridad)values('" & Funciones_Globales.ValidarSQL(txtPaterno.Text) & "','" & Funciones_Globales.ValidarSQL(txtMaterno.Text) & "','" & Funciones_Globales.ValidarSQL(txtNombre.Text) & "','" & Funciones_Globales.ValidarSQL(txtClave.Text) & "'," & Total & "," & valsstr & ",'',0,'" & Funciones_Globales.ValidarSQL(txtCorreo.Text) & "',0,'" & Funciones_Globales.ValidarSQL(txtpassword.Text) & "','" & Funciones_Globales.ValidarSQL(txtSMTP.Text) & "'," & txtPuerto.Text & "," & sseg & ")")
                 llenar()
@@ -223,13 +216,6 @@ Public Class FrmGen07
         End If
 
         Dim sseg As String = ValorFoxPro(chkSSL.Checked)
-        If OdbConnection.sTipoSistema <> "AdminPAQ" Then
-          If sseg = ".T." Then
-            sseg = "1"
-          Else
-            sseg = "0"
-          End If
-        End If
       Dim sPuerto As String = txtPuerto.Text
       If sPuerto = "" Then
         sPuerto = "0"
@@ -389,7 +375,7 @@ Public Class FrmGen07
 
 
   Private Sub txtPuerto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPuerto.KeyPress
-    ICLSLlenaControl.Enteros(e, txtPuerto, 1)
+    ICLSLlenaControl.Enteros(e, txtPuerto, 5)
   End Sub
 
   Private Sub txtPuerto_LostFocus(sender As Object, e As EventArgs) Handles txtPuerto.LostFocus

@@ -123,32 +123,39 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
-    ' Alta de usuario (FrmGen07: Nuevo, datos, Guardar) en tbl00001tk de CompacWAdmin.
+    ' Usuarios (FrmGen07) desde el menú: Nuevo, datos, el puerto tecla a tecla y SSL, Guardar: el usuario
+    ' queda en tbl00001tk de CompacWAdmin con su puerto de tres cifras y SSL.
     <Fact>
     Public Sub UsuarioNuevoDeFrmGen07SeGuardaEnTbl00001tk()
         AbreEmpresaDemo()
-        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-        Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
-        ' Sin Dispose: su HandleDestroyed llama a Dispose y bajo Mono se repite sin fin.
-        Dim frm As New FrmGen07
-        Try
-            Llama(frm, "FrmUsuarios_Load", frm, EventArgs.Empty)
-            Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
-            CType(Campo(frm, "txtClave"), TextBox).Text = "USRT"
-            CType(Campo(frm, "txtNombre"), TextBox).Text = "ANA"
-            CType(Campo(frm, "txtPaterno"), TextBox).Text = "PEREZ"
-            CType(Campo(frm, "txtCorreo"), TextBox).Text = "ana@ejemplo.mx"
-            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-            frm.Hide()
-            Dim dt As DataTable = Sql("SELECT nombre, paterno, email, puerto, acceso FROM tbl00001tk WHERE clave = @p0", "USRT")
-            Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
-            Assert.Equal("ANA", dt.Rows(0)("nombre").ToString.Trim)
-            Assert.Equal("PEREZ", dt.Rows(0)("paterno").ToString.Trim)
-            Assert.Equal("ana@ejemplo.mx", dt.Rows(0)("email").ToString.Trim)
-            Assert.Equal(25, CInt(dt.Rows(0)("puerto")))
-        Finally
-            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-        End Try
+        Dim avisos As New List(Of String)
+        Dim dt As DataTable = Nothing
+        EnLaOpcion(Of FrmGen07)("M80002", avisos,
+            Sub(frm)
+                Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
+                Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                CType(Campo(frm, "txtClave"), TextBox).Text = "USRT"
+                CType(Campo(frm, "txtNombre"), TextBox).Text = "ANA"
+                CType(Campo(frm, "txtPaterno"), TextBox).Text = "PEREZ"
+                CType(Campo(frm, "txtCorreo"), TextBox).Text = "ana@ejemplo.mx"
+                Dim puerto As TextBox = CType(Campo(frm, "txtPuerto"), TextBox)
+                puerto.Text = ""
+                For Each c As Char In "587"
+                    Dim tecla As New KeyPressEventArgs(c)
+                    Llama(frm, "txtPuerto_KeyPress", puerto, tecla)
+                    If Not tecla.Handled Then puerto.AppendText(tecla.KeyChar)
+                Next
+                CType(Campo(frm, "chkSSL"), CheckBox).Checked = True
+                Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                dt = Sql("SELECT nombre, paterno, email, puerto, seguridad FROM tbl00001tk WHERE clave = @p0", "USRT")
+                Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
+            End Sub)
+        Assert.Empty(avisos)
+        Assert.Equal("ANA", dt.Rows(0)("nombre").ToString.Trim)
+        Assert.Equal("PEREZ", dt.Rows(0)("paterno").ToString.Trim)
+        Assert.Equal("ana@ejemplo.mx", dt.Rows(0)("email").ToString.Trim)
+        Assert.Equal(587, CInt(dt.Rows(0)("puerto")))
+        Assert.True(CBool(dt.Rows(0)("seguridad")))
     End Sub
 
     ' FrmGen07: un clic en el renglón del usuario llena sus datos; Guardar los cambia y Eliminar (Sí) lo borra.
@@ -173,6 +180,7 @@ Public Class ConfiguracionTests
             CType(Campo(frm, "txtMaterno"), TextBox).Text = "SOTO"
             Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
             Assert.Equal("SOTO", Sql("SELECT materno FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0).ToString.Trim)
+            Assert.True(CBool(Sql("SELECT seguridad FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0)))
             grid.CurrentCell = renglon()
             Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
             Dim si = Comun.ContestaSi(avisos)

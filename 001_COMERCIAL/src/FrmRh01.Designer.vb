@@ -525,7 +525,7 @@ Partial Class FrmRh01
 		Me.dgvTurnosNoLab.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle7
 		Me.dgvTurnosNoLab.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
 		Me.dgvTurnosNoLab.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.fecha, Me.turno, Me.nombre, Me.idturno})
-		Me.dgvTurnosNoLab.Location = New System.Drawing.Point(-699, 150)
+		Me.dgvTurnosNoLab.Location = New System.Drawing.Point(575, 263)
 		Me.dgvTurnosNoLab.MultiSelect = False
 		Me.dgvTurnosNoLab.Name = "dgvTurnosNoLab"
 		Me.dgvTurnosNoLab.ReadOnly = True

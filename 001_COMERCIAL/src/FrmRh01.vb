@@ -226,7 +226,7 @@ Public Class FrmRh01
         Try
             If idtblConcepto = CNT_UNO Then
                 If dgvTurnosNoLab.Rows.Count > CNT_CERO Then
-                    For index As Short = CNT_UNO To dgvTurnosNoLab.Rows.Count - CNT_UNO
+                    For index As Short = CNT_CERO To dgvTurnosNoLab.Rows.Count - CNT_UNO
                         fecha = dgvTurnosNoLab.Item("fecha", index).Value
                         Dim bandfecha As String
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -350,7 +350,7 @@ Public Class FrmRh01
     Private Sub dtpDiaNoLaboral_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDiaNoLaboral.ValueChanged
         Call Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "", 3)
         If dgvTurnosNoLab.Rows.Count > CNT_CERO Then
-            For index As Short = CNT_UNO To dgvTurnosNoLab.Rows.Count - CNT_UNO
+            For index As Short = CNT_CERO To dgvTurnosNoLab.Rows.Count - CNT_UNO
                 dgvTurnosNoLab.Item("fecha", index).Value = dtpDiaNoLaboral.Text
             Next
         End If

@@ -368,44 +368,60 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
-    ' Días no laborales (FrmRh01): Nuevo, máquina, ciclo y fecha, Guardar; luego Eliminar ese renglón.
+    ' Elige en el combo de conceptos de FrmRh01 el del ident dado, como el usuario.
+    Private Shared Sub EligeConcepto(frm As FrmRh01, ident As Integer)
+        Dim conceptos = CType(Campo(frm, "cmbConcepto"), ComboBox)
+        conceptos.SelectedIndex = Enumerable.Range(0, conceptos.Items.Count).First(Function(k) CInt(CType(conceptos.Items(k), DataRowView)("ident")) = ident)
+    End Sub
+
+    ' Días no laborales (FrmRh01) desde el menú: Nuevo, máquina, ciclo y fecha, Guardar; Eliminar ese renglón;
+    ' luego DESCANSO GENERAL (concepto 1): un día para cada ciclo de cada turno, el primero incluido.
     <Fact>
     Public Sub DiaNoLaboralDeFrmRh01SeGuardaYSeElimina()
         AbreEmpresaDemo()
         SiembraMaquinas()
+        Dim general As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident = 1 AND ctipodoc = 80").Rows.Count = 0
+        If general Then Sql("INSERT INTO tblconceptostk(ident, descrip, ctipodoc) VALUES (1, 'DESCANSO GENERAL', 80)")
         Dim avisos As New List(Of String)
-        Dim t = CierraAvisos(avisos)
-        Dim frm As New FrmRh01
         Try
-            EnCulturaMx(Sub()
-                frm.Show()
-                EsperaCarga(frm)
-                Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
-                CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
-                Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
-                CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
-                CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 3)
-                Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
-                EsperaCarga(frm)
-                Dim dt As DataTable = Sql("SELECT fecha, turno, concepto, idtblconce, idtblturno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901")
-                Assert.Equal(1, dt.Rows.Count)
-                Assert.Equal(New Date(2031, 3, 3), CDate(dt.Rows(0)("fecha")))
-                Assert.Equal({2, 9902, 9901}, {CInt(dt.Rows(0)("turno")), CInt(dt.Rows(0)("idtblconce")), CInt(dt.Rows(0)("idtblturno"))})
-                Assert.Equal("MANTTO 9902", dt.Rows(0)("concepto").ToString)
-                Dim dias = CType(Campo(frm, "dgvDiasNoLab"), DataGridView)
-                dias.CurrentCell = dias.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nmaquina").Value).Trim = "MQ9901").Cells("nfecha")
-                t.Stop()
-                Dim si = ContestaSi()
-                Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
-                si.Stop()
-                t.Start()
-                EsperaCarga(frm)
-                Assert.Equal(0, Sql("SELECT fecha FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
-                Assert.Empty(avisos)
-            End Sub)
+            EnCulturaMx(Sub() EnLaOpcion(Of FrmRh01)("M80006", avisos,
+                Sub(frm)
+                    EsperaCarga(frm)
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    EligeConcepto(frm, 9902)
+                    CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
+                    Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
+                    CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
+                    CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 3)
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    EsperaCarga(frm)
+                    Dim dt As DataTable = Sql("SELECT fecha, turno, concepto, idtblconce, idtblturno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901")
+                    Assert.Equal(1, dt.Rows.Count)
+                    Assert.Equal(New Date(2031, 3, 3), CDate(dt.Rows(0)("fecha")))
+                    Assert.Equal({2, 9902, 9901}, {CInt(dt.Rows(0)("turno")), CInt(dt.Rows(0)("idtblconce")), CInt(dt.Rows(0)("idtblturno"))})
+                    Assert.Equal("MANTTO 9902", dt.Rows(0)("concepto").ToString)
+                    Dim dias = CType(Campo(frm, "dgvDiasNoLab"), DataGridView)
+                    dias.CurrentCell = dias.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nmaquina").Value).Trim = "MQ9901").Cells("nfecha")
+                    Dim si = Comun.ContestaSi(avisos)
+                    Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+                    si.Stop()
+                    EsperaCarga(frm)
+                    Assert.Equal(0, Sql("SELECT fecha FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
+                    ' Tras recargar, el combo puede quedar en el concepto 1 sin sus ciclos: se elige otro y luego ése.
+                    EligeConcepto(frm, 9901)
+                    EligeConcepto(frm, 1)
+                    CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 4)
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    EsperaCarga(frm)
+                End Sub))
+            Assert.Equal({"¿Desea eliminar este día no laboral?"}, avisos.ToArray())
+            ' Cada ciclo de cada turno (el 9901 tiene dos), turno:ciclo.
+            Dim ciclos = Sql("SELECT idturno, turnodiari FROM tblturnos ORDER BY idturno").Rows.Cast(Of DataRow).SelectMany(Function(r) Enumerable.Range(1, CInt(r(1))).Select(Function(c) CInt(r(0)) & ":" & c))
+            Assert.Contains("9901:1", ciclos)
+            Assert.Equal(ciclos.ToArray(), Sql("SELECT idtblturno, turno FROM dias_no_laborales WHERE idtblconce = 1 AND fecha = '20310304' ORDER BY idtblturno, turno").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
         Finally
-            t.Stop()
-            frm.Hide()
+            Sql("DELETE FROM dias_no_laborales WHERE idtblconce = 1 AND fecha = '20310304'")
+            If general Then Sql("DELETE FROM tblconceptostk WHERE ident = 1 AND ctipodoc = 80")
             BorraMaquinas()
         End Try
     End Sub

@@ -210,6 +210,9 @@ Partial Public Class FrmCng01
         Try
             ' Every process starts unauthorized ('false'). The flags are set later per user.
             dttAutorProcesos = ICLSDevuelveDts.DevuelveDTS("valor, descrip, 'false' as autoproces,ident", "tblconfiguraciontk", "WHERE ctipodoc = 110 and ident not in(23,30,32,36)", 0).Tables(0)
+            ' La casilla de Autorizado se pinta marcada sólo con valores Boolean (Mono no traduce el texto 'false'/'True').
+            dttAutorProcesos.Columns.Remove("autoproces")
+            dttAutorProcesos.Columns.Add(New DataColumn("autoproces", GetType(Boolean)) With {.DefaultValue = False})
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -253,7 +253,10 @@ Partial Public Class FrmCng01
             For i As Integer = 0 To j Step 1
                 validatabla = CBool(ICLSDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ctipodoc = 110 and ident=" & dgvAutorProcesos("cIdent", i).Value, "S"))
                 Dim cidcampo As String = dgvAutorProcesos.Item(cIdent.Index, i).Value
-                If validatabla Then
+                ' El proceso queda controlado (validar) mientras algún usuario lo tenga autorizado en su suma, no según el usuario a la vista.
+                Dim valor As Integer = CInt(dgvAutorProcesos("valor", i).Value)
+                Dim autorizado As Boolean = dttAutorUsuarios.Rows.Cast(Of DataRow).Any(Function(u) Val(u("autoproces").ToString) Mod (valor * 2) >= valor)
+                If validatabla And Not autorizado Then
                     Dim sval As String
                     If sTipoSistema = "AdminPAQ" Then
                         sval = ".F."
@@ -263,7 +266,7 @@ Partial Public Class FrmCng01
                         ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET validar=" & sval & " WHERE ctipodoc = 110 and ident=" & dgvAutorProcesos("cIdent", i).Value)
                     End If
                 Else
-                    If dgvAutorProcesos("autoproces", i).Value And validatabla = False Then
+                    If autorizado And validatabla = False Then
                         Dim sval As String
                         If sTipoSistema = "AdminPAQ" Then
                             sval = ".T."

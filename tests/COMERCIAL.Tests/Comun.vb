@@ -142,13 +142,14 @@ Module Comun
 
     ' Como el usuario: la opción "nombre" del menú principal abre su forma (modal); con ella abierta corre
     ' el trabajo y la cierra. Los avisos se cierran y guardan; un fallo del trabajo se vuelve a lanzar.
+    ' Las formas que otras pruebas dejaron ocultas no cuentan.
     Sub EnLaOpcion(Of T As Form)(nombre As String, avisos As List(Of String), trabajo As Action(Of T))
         Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
             SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = nombre)
         Dim hecho As Boolean = False, falla As Exception = Nothing
         Using abre As New Timer With {.Interval = 300}
             AddHandler abre.Tick, Sub()
-                                        Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                        Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                                         If frm Is Nothing Then Exit Sub
                                         abre.Stop()
                                         Try

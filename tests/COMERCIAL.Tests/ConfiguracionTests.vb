@@ -69,57 +69,65 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' Control de Procesos (FrmCng01) desde el menú termina de cargar (sólo con su pestaña; las rejillas de correos
+    ' que quita no se tocan); los procesos marcados a un usuario se guardan como la suma de
+    ' sus valores (autoproces) y se ven marcados al volver a elegirlo tras la recarga; cada proceso queda
+    ' controlado (validar) mientras algún usuario lo tenga, y un segundo Guardar no lo cambia.
     <Fact>
-    Public Sub AutorizarProcesosEnFrmCng01GuardaLaSumaDeLosValoresEnAutoproces()
+    Public Sub AutorizarProcesosEnFrmCng01GuardaLaSumaYSeVenAlVolverAlUsuario()
         AbreEmpresaDemo()
-        ' Un proceso autorizable (tblconfiguraciontk ctipodoc 110) con su valor.
-        Dim mantto As New ClsManttoTablas
-        mantto.operacion("DELETE FROM tblconfiguraciontk WHERE ctipodoc=110 AND ident=91")
-        mantto.operacion("INSERT INTO tblconfiguraciontk(ident, valor, descrip, validar, ctipodoc) VALUES (91, 4, 'Proceso de prueba', 0, 110)")
-        Using frm As New FrmCng01
-            Asigna(frm, "rutactual", "adEmpresaDemo")
-            Asigna(frm, "rutatemp", "CompacWAdmin")
-            Llama(frm, "CargarUsuarios")
-            Llama(frm, "CargarProcesos")
-            Dim usuarios As DataTable = frm.GetType().GetField("dttAutorUsuarios", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
-            Dim procesos As DataTable = frm.GetType().GetField("dttAutorProcesos", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
-            frm.CreateControl()
-            frm.dgvAutorUsuarios.DataSource = usuarios
-            frm.dgvAutorProcesos.DataSource = procesos
-            usuarios.AcceptChanges()
-            Dim esperado As Integer = CInt(procesos.Rows(0)("valor"))
-            procesos.Rows(0)("autoproces") = "True"
-            frm.dgvAutorUsuarios.CurrentCell = frm.dgvAutorUsuarios(0, 0)
-            Llama(frm, "AgregarAutorProcesos")
-            Dim idUser As Integer = CInt(usuarios.Rows(0)("iduser"))
-            Llama(frm, "GuardarAutorProcesUsuarios")
-            OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-            Dim guardado As String = New CLSdevuelveDts().DevuelveValor("autoproces", "tbl00001tk", "WHERE iduser=" & idUser, "I")
-            Call New ClsManttoTablas().operacion("UPDATE tbl00001tk SET autoproces=0 WHERE iduser=" & idUser)
-            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-            mantto.operacion("DELETE FROM tblconfiguraciontk WHERE ctipodoc=110 AND ident=91")
-            Assert.Equal(CStr(esperado), guardado)
-        End Using
-    End Sub
-
-    ' FrmCng01 abre con sólo la pestaña de Control de procesos: termina de cargar (datCargados = 1) y
-    ' muestra los usuarios y los procesos, sin tocar las rejillas de la pestaña de correos que quitó.
-    <Fact>
-    Public Sub ControlDeProcesosDeFrmCng01TerminaDeCargar()
-        AbreEmpresaDemo()
+        Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93)")
+        Dim validar As DataTable = Sql("SELECT ident, validar FROM tblconfiguraciontk WHERE ctipodoc = 110")
+        Dim correo As DataTable = Sql("SELECT ident, clave, descrip, depto, ctipodoc, valida FROM tblconceptostk WHERE ctipodoc IN (5000, 5003)")
+        Sql("INSERT INTO tblconfiguraciontk(ident, valor, descrip, validar, ctipodoc) VALUES (91, 1024, 'PRUEBA A', 0, 110), (92, 2048, 'PRUEBA B', 1, 110), (93, 4096, 'PRUEBA C', 1, 110)")
+        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+        Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
+        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, autoproces) VALUES (9611, 'PRUEBA', '', 'PROCESOS', 'prc9611', 1, 0, 0)" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF")
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         Dim avisos As New List(Of String)
-        Dim t = CierraAvisos(avisos)
-        Dim frm As New FrmCng01
+        Dim marcas As New List(Of Object)
+        Dim validarTrasGuardar As New List(Of String)
+        Dim estado = Function() String.Join(",", Sql("SELECT ident, validar FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93) ORDER BY ident").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & If(CBool(r(1)), 1, 0)))
         Try
-            frm.Show()
-            Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
-            Assert.Equal(1, CByte(Campo(frm, "datCargados")))
-            Assert.True(frm.dgvAutorUsuarios.RowCount > 0)
-            Assert.Equal("Proceso Terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
+            EnLaOpcion(Of FrmCng01)("M80001", avisos,
+                Sub(frm)
+                    Dim cargado = Sub() Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
+                    Dim usuario = Sub(id As Integer) frm.dgvAutorUsuarios.CurrentCell = frm.dgvAutorUsuarios.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("iduser").Value) = id).Cells("DataGridViewTextBoxColumn2")
+                    Dim proceso = Function(ident As Integer) frm.dgvAutorProcesos.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("cIdent").Value) = ident)
+                    cargado()
+                    Assert.Equal("Proceso Terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
+                    usuario(9611)
+                    proceso(91).Cells("autoproces").Value = True
+                    proceso(93).Cells("autoproces").Value = True
+                    frm.dgvAutorProcesos.CurrentCell = proceso(92).Cells("descrip")
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    cargado()
+                    validarTrasGuardar.Add(estado())
+                    usuario(1)
+                    usuario(9611)
+                    marcas.AddRange({91, 92, 93}.Select(Function(ident) proceso(ident).Cells("autoproces").Value))
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    cargado()
+                    validarTrasGuardar.Add(estado())
+                End Sub)
+            OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+            Assert.Equal(1024 + 4096, CInt(Sql("SELECT autoproces FROM tbl00001tk WHERE iduser = 9611").Rows(0)(0)))
+            ' Valores Boolean: con texto ("True") la casilla se pinta sin marca.
+            Assert.Equal(New Object() {True, False, True}, marcas.ToArray())
+            Assert.Equal({"91:1,92:0,93:1", "91:1,92:0,93:1"}, validarTrasGuardar.ToArray())
             Assert.Empty(avisos)
         Finally
-            t.Stop()
-            frm.Hide()
+            OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+            Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+            Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93)")
+            For Each r As DataRow In validar.Rows
+                Sql("UPDATE tblconfiguraciontk SET validar = @p0 WHERE ctipodoc = 110 AND ident = @p1", r("validar"), r("ident"))
+            Next
+            Sql("DELETE FROM tblconceptostk WHERE ctipodoc IN (5000, 5003)")
+            For Each r As DataRow In correo.Rows
+                Sql("INSERT INTO tblconceptostk(ident, clave, descrip, depto, ctipodoc, valida) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", r.ItemArray)
+            Next
         End Try
     End Sub
 

@@ -389,6 +389,9 @@ Public Class ConfiguracionTests
         AbreEmpresaDemo()
         SiembraMaquinas()
         Dim general As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident = 1 AND ctipodoc = 80").Rows.Count = 0
+        ' Un turno sin número de ciclos (lo deja otra prueba) detiene la carga de ciclos: mientras tanto cuenta con 0.
+        Dim sinCiclos As Object() = Sql("SELECT idturno FROM tblturnos WHERE turnodiari IS NULL").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray()
+        Sql("UPDATE tblturnos SET turnodiari = 0 WHERE turnodiari IS NULL")
         If general Then Sql("INSERT INTO tblconceptostk(ident, descrip, ctipodoc) VALUES (1, 'DESCANSO GENERAL', 80)")
         Dim avisos As New List(Of String)
         Try
@@ -430,37 +433,53 @@ Public Class ConfiguracionTests
         Finally
             Sql("DELETE FROM dias_no_laborales WHERE idtblconce = 1 AND fecha = '20310304'")
             If general Then Sql("DELETE FROM tblconceptostk WHERE ident = 1 AND ctipodoc = 80")
+            For Each id In sinCiclos
+                Sql("UPDATE tblturnos SET turnodiari = NULL WHERE idturno = @p0", id)
+            Next
             BorraMaquinas()
         End Try
     End Sub
 
-    ' Saldo cero (FrmGen23) borra unas setenta tablas compartidas de la empresa: sólo se prueba que no borra
-    ' nada con una clave equivocada ni cuando la confirmación no se contesta con "Sí".
+    ' Saldo cero (FrmGen23) desde el menú: con una clave equivocada o sin "Sí" a la confirmación no borra nada; con la
+    ' clave del usuario y "Sí" vacía las tablas de la empresa abierta y lo avisa. Corre sobre una empresa propia
+    ' (adSaldoCero, con las tablas que el programa crea al abrirla) para no vaciar la empresa demo de las demás pruebas.
     <Fact>
-    Public Sub SaldoCeroSinClaveCorrectaNiConfirmacionNoBorraNada()
+    Public Sub SaldoCeroVaciaLaEmpresaAbiertaSoloConLaClaveYLaConfirmacion()
         AbreEmpresaDemo()
         SiembraMaquinas()
         Sql("INSERT INTO dias_no_laborales(fecha, turno, concepto, maquina, idtblconce, idtblturno) VALUES ('20310303', 1, 'PARO 9901', @p0, 9901, 9901)", "MQ9901")
-        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
+        Dim principal = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal
+        Sql("CREATE DATABASE adSaldoCero")
+        Call New ClsGeneraTablas().GeneraTablaComercial("adSaldoCero")
+        principal.PRutaEmpresa = "adSaldoCero"
+        OdbConnection.CreaConnection("adSaldoCero", OdbConnection.sTipoSistema)
+        Sql("INSERT INTO dias_no_laborales(fecha, turno, concepto, maquina, idtblconce, idtblturno) VALUES ('20310304', 1, 'DESCANSO GENERAL', 'N/A', 1, 1), ('20310304', 2, 'DESCANSO GENERAL', 'N/A', 1, 1)")
+        Sql("INSERT INTO tkscaract_valor(cidmodel01, cidprodu01, valorcarac) VALUES (1, 1, 'ROJO')")
+        Dim filas = Function() Sql("SELECT fecha FROM dias_no_laborales").Rows.Count + Sql("SELECT valorcarac FROM tkscaract_valor").Rows.Count
         Dim avisos As New List(Of String)
-        Dim t = CierraAvisos(avisos)
-        Dim frm As New FrmGen23
+        Dim mensajes As New List(Of String)
         Try
-            frm.Show()
-            frm.mskAcceso.Text = "otra"
-            Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
-            Assert.Equal("Contraseña incorrecta", frm.LblInfo.Text)
-            Assert.Empty(avisos)
-            frm.mskAcceso.Text = "admin"
-            Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
-            Assert.Equal({"Estás a punto de eliminar datos ¿Deseas continuar?"}, avisos.ToArray())
-            Assert.Equal(1, Sql("SELECT turno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
-            Assert.Equal(2, Sql("SELECT clave FROM maquinas WHERE clave IN (@p0, @p1)", "MQ9901", "MQ9902").Rows.Count)
+            EnLaOpcion(Of FrmGen23)("M85001", avisos,
+                Sub(frm)
+                    frm.mskAcceso.Text = "otra"
+                    Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+                    mensajes.Add(frm.LblInfo.Text & ":" & filas())
+                    frm.mskAcceso.Text = "admin"
+                    Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+                    mensajes.Add(filas().ToString)
+                    Dim si = Comun.ContestaSi(avisos)
+                    Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+                    si.Stop()
+                    mensajes.Add(frm.LblInfo.Text & ":" & filas())
+                End Sub)
+            Assert.Equal({"Contraseña incorrecta:3", "3", "Se han eliminado los registros:0"}, mensajes.ToArray())
+            Assert.Equal({"Estás a punto de eliminar datos ¿Deseas continuar?", "Estás a punto de eliminar datos ¿Deseas continuar?"}, avisos.ToArray())
         Finally
-            t.Stop()
-            frm.Hide()
-            BorraMaquinas()
+            principal.PRutaEmpresa = "adEmpresaDemo"
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         End Try
+        Assert.Equal(1, Sql("SELECT turno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
+        BorraMaquinas()
     End Sub
 
     ' Validación de movimientos (FrmUti01, por orden): sobre el rango 9701..9702, las etapas MA-3 de

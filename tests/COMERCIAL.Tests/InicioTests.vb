@@ -73,6 +73,12 @@ Public Class InicioTests
         Dim avisoDeErrores As FieldInfo = GetType(Application).GetField("ThreadException", BindingFlags.Static Or BindingFlags.NonPublic)
         Dim antes As Object = avisoDeErrores.GetValue(Nothing)
         tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", "AdminPAQ")
+        ' Application.Exit cierra toda forma abierta: las que otras pruebas dejaron ocultas se desechan antes.
+        Using CierraAvisos(New List(Of String))
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                f.Dispose()
+            Next
+        End Using
         Dim avisos As New List(Of String)
         Dim frm As New FrmPrincipal
         Try

@@ -62,6 +62,61 @@ Public Class InicioTests
         End Try
     End Sub
 
+    ' En AdminPAQ el inicio pasa por la licencia (Librerias.SL): sin AdminPAQ instalado avisa, la rechaza
+    ' (Application.Exit) y el programa termina sin otro aviso ni error, sin llegar al acceso.
+    <Fact>
+    Public Sub ElInicioEnAdminPaqTerminaEnSilencioSiLaLicenciaRechaza()
+        Dim tipos As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot
+        Dim habia As Microsoft.Win32.RegistryKey = tipos.OpenSubKey(".xlns\xl360sys")
+        Dim tipo As Object = habia?.GetValue("tipoSys")
+        ' La ventana nueva agrega su aviso de errores (ThreadException); al final queda el de antes.
+        Dim avisoDeErrores As FieldInfo = GetType(Application).GetField("ThreadException", BindingFlags.Static Or BindingFlags.NonPublic)
+        Dim antes As Object = avisoDeErrores.GetValue(Nothing)
+        tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", "AdminPAQ")
+        ' Application.Exit cierra toda forma abierta: las que otras pruebas dejaron ocultas se desechan antes.
+        Using CierraAvisos(New List(Of String))
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                f.Dispose()
+            Next
+        End Using
+        Dim avisos As New List(Of String)
+        Dim frm As New FrmPrincipal
+        Try
+            Using CierraAvisos(avisos)
+                frm.Show()
+                Pausa(0.5)
+            End Using
+            Assert.Equal({"No se encuentra instalado AdminPaq"}, avisos.ToArray())
+            Assert.True(frm.IsDisposed)
+        Finally
+            avisoDeErrores.SetValue(Nothing, antes)
+            If habia Is Nothing Then tipos.DeleteSubKeyTree(".xlns\xl360sys") Else tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", tipo)
+            OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        End Try
+    End Sub
+
+    ' Utilerías › Abrir empresa lista las empresas de la base general; Salir deja la empresa abierta
+    ' conectada y el menú con los permisos del usuario en ella.
+    <Fact>
+    Public Sub AbrirEmpresaYSalirDejaLaEmpresaAbiertaConSuMenu()
+        AbreEmpresaDemo()
+        OdbConnection.sBaseDatos = "CompacWAdmin"   ' la base general, como la deja el inicio
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of FrmGen001_Empresas)("M85006", avisos,
+                Sub(frm)
+                    Dim grd As DataGridView = CType(Campo(frm, "GrdEmpresas"), DataGridView)
+                    Assert.Contains("EMPRESA DEMO SA DE CV", grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Cnombree01").Value.ToString.Trim))
+                    Llama(frm, "ToolStripButton6_Click", frm, EventArgs.Empty)
+                End Sub)
+        Finally
+            OdbConnection.sBaseDatos = "adEmpresaDemo"
+        End Try
+        Assert.Empty(avisos)
+        Assert.Contains("Initial Catalog=adEmpresaDemo", OdbConnection.SQLConnection.ConnectionString)
+        Assert.True(Principal.tsmPrincipal.Items.Item("M85000").Enabled)
+    End Sub
+
     ' Una empresa nueva recibe de tblActualiza la configuración por omisión que leen las pantallas
     ' (lo que FrmGen08 guarda tal como abre), incluidas las tres filas de correo que FrmCng01 lee por posición.
     <Fact>

@@ -350,12 +350,13 @@ Public Class AlmacenTests
                     Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
                     espera()
                 End Using
-                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES, M.CTEXTOEXTRA1 FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY D.CIDCONCEPTODOCUMENTO DESC", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
                 ' El recorte de memoria tras asentar (kernel32, malloc_trim en Mono) no deja aviso de error.
                 Assert.DoesNotContain(avisos, Function(a) a.Contains("SetProcessWorkingSetSize"))
-                Assert.Equal({"2|MP001|1|10", "1|PT001|2|5"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                ' Cada movimiento lleva la orden (CTEXTOEXTRA1), con la que Modificación seguimiento y las devoluciones lo encuentran.
+                Assert.Equal({"2|MP001|1|10|9440->OP", "1|PT001|2|5|9440->OP"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
                 ' actualizaPlaneacion lleva la salida a la materia prima; la entrega, al producto terminado.
                 Dim plan = Sql("SELECT codigo, CAST(salida_act AS int), CAST(ent_prod AS int) FROM planea_produccion WHERE orden=9440 ORDER BY seccion")
                 Assert.Equal({"PT001|0|5", "MP001|10|10"}, plan.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)

@@ -52,7 +52,8 @@ Public Class FrmPrincipal
         "G|M70000|Destajo", "I|M70001|Actividades|FrmGen20", "I|M70002|Asignación de cupones a Operarios|FrmGen22", "I|M70003|Calendario de semanas destajo|FrmGen24",
         "I|M70004|Cupón productivo|FrmIng22", "I|M70005|Configuración de etiqueta|FrmEti01",
         "G|M75000|Reportes", "I|M75001|Consumos por Órdenes de producción|FrmRpCos01", "I|M75002|Prorrateo por orden|FrmRpCos02", "I|M75003|Cierre de Órdenes de Producción por recosteo|frmRptCopper",
-        "I|M75004|Nómina General / por Operario|FrmRptDsj01", "I|M75005|Nómina diaria|FrmRptDsj03", "I|M75006|Reporte Eficiencias y Pago|FrmRpDsj07",
+        "I|M75004|Nómina General|FrmRptDsj01|Nómina General", "I|M75004|Nómina por Operario|FrmRptDsj01|Nómina por Operario",
+        "I|M75005|Nómina diaria|FrmRptDsj03", "I|M75006|Reporte Eficiencias y Pago|FrmRpDsj07",
         "I|M75007|Marbetes por orden|FrmRptIng21", "I|M75008|Reporte Kárdex Global|FrmRptIng22", "I|M75009|Órdenes de producción para seguimiento|FrmRptIng24",
         "I|M75010|Explosión de Órdenes de producción masiva|FrmRptPnl01", "I|M75011|Reporte de estatus|FrmRpEst02",
         "G|M80000|Configuración", "I|M80001|Configuraciones especiales|FrmCng01", "I|M80002|Usuarios|FrmGen07", "I|M80003|Configuración General|FrmGen08",
@@ -114,6 +115,7 @@ Public Class FrmPrincipal
             If frm Is Nothing Then Exit Sub
             If p(0) = "FrmCos13" Then CallByName(frm, "sTipoGasto", CallType.Let, variante)
             If p(0) = "FrmCos15" Then CallByName(frm, "sTipoCentro", CallType.Let, variante)
+            If p(0) = "FrmRptDsj01" Then CType(frm, FrmRptDsj01).lblTitulo.Text = variante
             frm.ShowDialog()
         Catch ex As Exception
             MsgBox(ex.Message)

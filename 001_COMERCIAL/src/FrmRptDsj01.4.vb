@@ -125,17 +125,18 @@ Partial Public Class FrmRptDsj01
             For iR = 0 To DgvReporte.RowCount - 1
                 iC = 1
 
-                ' A header row is written each time the compared value changes, so every group
-                ' gets its own headers. Grid column iEnc+2 goes to sheet column iEnc+3.
+                ' A header row is written each time the operator (grid column 0, idoperario)
+                ' changes, so every operator gets its own headers. Grid column iEnc+2 goes to
+                ' sheet column iEnc+3, over its values.
                 If Folio <> DgvReporte.Item(0, iR).Value Then
-                    For iEnc As Integer = 0 To DgvReporte.ColumnCount - 5
+                    For iEnc As Integer = 0 To DgvReporte.ColumnCount - 3
                         Hoja.Cells(filas, iEnc + 3) = DgvReporte.Columns(iEnc + 2).HeaderText
                     Next
-                    Folio = DgvReporte.Item(3, iR).Value
+                    Folio = DgvReporte.Item(0, iR).Value
                     filas = filas + 1
                 End If
                 'columnaas Cantidad
-                For iCol As Integer = 0 To DgvReporte.ColumnCount - 5
+                For iCol As Integer = 0 To DgvReporte.ColumnCount - 1
                     Hoja.Cells(filas, iC) = DgvReporte.Item(iCol, iR).Value
                     iC = iC + 1
                 Next

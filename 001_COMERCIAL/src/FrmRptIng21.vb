@@ -324,8 +324,8 @@ Public Class FrmRptIng21
                     Exit Sub
                 End If
 
-                ' This clave is stripped from both folio texts so they line up with the SQL
-                ' expression below.
+                ' This clave is stripped from both folio texts, leaving the order numbers the
+                ' range below compares.
                 Dim sIdDespos As String = iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=3 AND ctipodoc=1000", "S").Trim
                 Dim sFolIni As String = cmbFolioInicio.Text
                 Dim sFolFin As String = cmbFolioFin.Text
@@ -343,16 +343,9 @@ Public Class FrmRptIng21
                 If cmbFolioInicio.SelectedItem.Value = cmbFolioFin.SelectedItem.Value Then
                     sCondicion = "WHERE " & sActiva & " and ident=" & cmbFolioInicio.SelectedItem.Value
                 Else
-                    ' Compares orden concatenated with folio minus its first character against the
-                    ' trimmed combo text, so both sides must give the same digits. For orden 12
-                    ' and folio "X7" the SQL side gives "127"; the text "12X7" gives the same only
-                    ' if "X" is the removed clave. str(orden,50) pads to 50 characters before the
-                    ' trim. AdminPAQ spells the function SUBSTR, SQL Server SUBSTRING.
-                    sCondicion = "WHERE " & sActiva & " AND (ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" &
-                                        IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") &
-                                        "(folio,2,len(folio))))>=" & sFolIni & " and ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" &
-                                        IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") &
-                                        "(folio,2,len(folio))))<=" & sFolFin & ")"
+                    ' Compares the order numbers (the text before the first "-"), so a folio with
+                    ' letters such as 8832-Q02-000000002 falls in the range by its number 8832.
+                    sCondicion = "WHERE " & sActiva & " AND (pp.orden>=" & sFolIni & " and pp.orden<=" & sFolFin & ")"
                 End If
 
             ElseIf rdbFecha.Checked Then

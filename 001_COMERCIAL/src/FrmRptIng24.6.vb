@@ -94,13 +94,14 @@ Partial Public Class FrmRptIng24
                 iColumna = 1
 
                 LibroTrabajo.Cells(iRenglon, iColumna) = "Serie"
-                ' Header values are taken only from the first matched row. Columns 1, 2, 4, 12 and
-                ' 15 are assumed equal across all rows of the order.
-                LibroTrabajo.Cells(iRenglon, iColumna + 1) = rowSerie(0)(1)
+                ' Header values are taken only from the first matched row (Col1 the order, Col2
+                ' its date, Col6 and Col7 the product, Col10 its quantity), the same on all rows
+                ' of the order.
+                LibroTrabajo.Cells(iRenglon, iColumna + 1) = rowSerie(0)(0)
 
 
                 LibroTrabajo.Cells(iRenglon + 1, iColumna) = "Fecha"
-                LibroTrabajo.Cells(iRenglon + 1, iColumna + 1) = rowSerie(0)(2)
+                LibroTrabajo.Cells(iRenglon + 1, iColumna + 1) = rowSerie(0)(1)
 
                 LibroTrabajo.Cells(iRenglon + 2, iColumna) = "Código Rastreo"
                 LibroTrabajo.Cells(iRenglon + 2, iColumna + 1) = ""
@@ -141,16 +142,16 @@ Partial Public Class FrmRptIng24
                 End With
 
                 LibroTrabajo.Cells(iRenglon + 1, iColumna) = "Producto"
-                LibroTrabajo.Cells(iRenglon + 1, iColumna + 1) = rowSerie(0)(4)
+                LibroTrabajo.Cells(iRenglon + 1, iColumna + 1) = rowSerie(0)(5)
 
                 LibroTrabajo.Cells(iRenglon + 2, iColumna) = "Descripción"
-                LibroTrabajo.Cells(iRenglon + 2, iColumna + 1) = rowSerie(0)(12)
+                LibroTrabajo.Cells(iRenglon + 2, iColumna + 1) = rowSerie(0)(6)
 
                 LibroTrabajo.Cells(iRenglon + 3, iColumna) = "Proyecto"
                 LibroTrabajo.Cells(iRenglon + 3, iColumna + 1) = ""
 
                 LibroTrabajo.Cells(iRenglon + 4, iColumna) = "Cantidad"
-                LibroTrabajo.Cells(iRenglon + 4, iColumna + 1) = rowSerie(0)(15)
+                LibroTrabajo.Cells(iRenglon + 4, iColumna + 1) = rowSerie(0)(9)
 
                 LibroTrabajo.Cells(iRenglon + 5, iColumna) = "Kg MP Pieza"
                 LibroTrabajo.Cells(iRenglon + 5, iColumna + 1) = ""
@@ -218,33 +219,34 @@ Partial Public Class FrmRptIng24
                 'ESTRUCTURA-----------------------
                 iRenglon = iRenglon + 1
                 ' iContador marks the first data row. Only then are the order's code, description,
-                ' unit and quantity written once into A:D of row 16, and iRenglon moves on.
+                ' unit and quantity written once into I:L of row 16, under the structure's
+                ' headers, and iRenglon moves on.
                 Dim iContador As Integer = 0
                 For Each row As DataRow In rowSerie
 
                     If iContador = 0 Then
 
-                        LibroTrabajo.Cells(iRenglon, 1) = rowSerie(0)(5)
+                        LibroTrabajo.Cells(iRenglon, 9) = rowSerie(0)(5)
                         With LibroTrabajo.Range(LibroTrabajo.Cells(iRenglon, 1), LibroTrabajo.Cells(iRenglon, 1))
                             .BorderAround(Type.Missing, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
                         End With
 
-                        LibroTrabajo.Cells(iRenglon, 2) = rowSerie(0)(6)
+                        LibroTrabajo.Cells(iRenglon, 10) = rowSerie(0)(6)
                         With LibroTrabajo.Range(LibroTrabajo.Cells(iRenglon, 2), LibroTrabajo.Cells(iRenglon, 2))
                             .BorderAround(Type.Missing, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
                         End With
 
-                        ' The unit name is looked up by product code (column 4). The table and
+                        ' The unit name is looked up by product code (Col6). The table and
                         ' column names switch between the AdminPAQ schema and the other schema
                         ' according to sTipoSistema.
-                        LibroTrabajo.Cells(iRenglon, 3) = iCLSdevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cnombreu01", "cnombreunidad"),
+                        LibroTrabajo.Cells(iRenglon, 11) = iCLSdevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cnombreu01", "cnombreunidad"),
                                                           IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005 INNER JOIN mgw10026 ON mgw10005.cidunida01 = mgw10026.cidunidad", "admProductos INNER JOIN admUnidadesMedidaPeso ON admProductos.CIDUNIDADBASE = admUnidadesMedidaPeso.cidunidad"),
-                                                          IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where ccodigop01='", "where ccodigoproducto='") & rowSerie(0)(4) & "'", "S")
+                                                          IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where ccodigop01='", "where ccodigoproducto='") & rowSerie(0)(5) & "'", "S")
                         With LibroTrabajo.Range(LibroTrabajo.Cells(iRenglon, 3), LibroTrabajo.Cells(iRenglon, 3))
                             .BorderAround(Type.Missing, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
                         End With
 
-                        LibroTrabajo.Cells(iRenglon, 4) = rowSerie(0)(7)
+                        LibroTrabajo.Cells(iRenglon, 12) = rowSerie(0)(9)
                         With LibroTrabajo.Range(LibroTrabajo.Cells(iRenglon, 4), LibroTrabajo.Cells(iRenglon, 4))
                             .BorderAround(Type.Missing, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
                         End With
@@ -278,12 +280,12 @@ Partial Public Class FrmRptIng24
 
                     End If
 
-                    ' Indexes 18 to 31 map to columns I (9) to V (22), so index 18 goes to column
-                    ' 9 and index 30 to column 21. Each row needs at least 31 columns. Index 31
-                    ' writes nothing, so column V is bordered but empty.
-                    For index = 18 To 31
+                    ' Each component goes under the headers from column I (9): Código ← Col12,
+                    ' Descripción ← Col13, UM ← Col16, C. Fabricar ← Col15; the other headers'
+                    ' cells (-1) are bordered and left for the sheet's user.
+                    For Each index As Integer In {11, 12, 15, 14, -1, -1, -1, -1, -1, -1}
 
-                        If index < 31 Then
+                        If index >= 0 Then
                             LibroTrabajo.Cells(iRenglon, iColumna) = (row(index))
                         End If
 

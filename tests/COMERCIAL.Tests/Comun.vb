@@ -142,9 +142,10 @@ Module Comun
 
     ' Como el usuario: la opción "nombre" del menú principal abre su forma (modal); con ella abierta corre
     ' el trabajo y la cierra. Los avisos se cierran y guardan; un fallo del trabajo se vuelve a lanzar.
-    Sub EnLaOpcion(Of T As Form)(nombre As String, avisos As List(Of String), trabajo As Action(Of T))
+    ' Entre opciones del mismo nombre (un permiso) elige la del texto dado.
+    Sub EnLaOpcion(Of T As Form)(nombre As String, avisos As List(Of String), trabajo As Action(Of T), Optional texto As String = Nothing)
         Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
-            SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = nombre)
+            SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = nombre AndAlso (texto Is Nothing OrElse i.Text = texto))
         Dim hecho As Boolean = False, falla As Exception = Nothing
         Using abre As New Timer With {.Interval = 300}
             AddHandler abre.Tick, Sub()

@@ -142,31 +142,33 @@ Public Class ReportesTests
         End Try
     End Sub
 
-    ' Trabajo: Marbetes por orden (FrmRptIng21), selección libre de las dos órdenes de PT001 con 10 y
-    ' 6 marbetes: el consolidado da un solo renglón de PT001 con 16 a producir y 16 marbetes.
+    ' Trabajo: Marbetes por orden (FrmRptIng21) desde el menú, rango de folios de 9564 a la orden de
+    ' folio con letras (antes "invalid input syntax for type numeric"): el detalle da las dos órdenes y
+    ' el consolidado un solo renglón de PT001 con 16 a producir y 16 marbetes (10 + 6).
     <Fact>
-    Public Sub MarbetesDeDosOrdenesDelMismoProductoSeConsolidan()
+    Public Sub MarbetesPorRangoDeFoliosConLetrasSeConsolidan()
         AbreEmpresaDemo()
         Dim idents As Integer() = SiembraOrdenes()
         Sql("INSERT INTO tblmarbetes (id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, 1, 1, 10, 10, 'A')", idents(0))
         Sql("INSERT INTO tblmarbetes (id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, 1, 1, 6, 6, 'B')", idents(1))
         Dim avisos As New List(Of String)
+        Dim inicio As Date = Now.AddSeconds(-1)
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptIng21
-                frm.Show()
-                Dim destino As DataGridView = CType(Campo(frm, "dgvDestino"), DataGridView)
-                For Each ident As Integer In idents
-                    destino.Rows.Add(ident.ToString, ident)
-                Next
-                CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True
+            EnLaOpcion(Of FrmRptIng21)("M75007", avisos, Sub(frm)
+                Dim folio As RadioButton = CType(Campo(frm, "rdbFolio"), RadioButton)
+                folio.Checked = True
+                Llama(frm, "rdbFolio_Click", folio, EventArgs.Empty)
+                Dim ini As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), fin As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
+                ini.SelectedIndex = ini.FindStringExact("9564->OP")
+                fin.SelectedIndex = fin.FindStringExact("9565-P01-000000001->OP")
                 Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
-                frm.Hide()
-                Assert.Empty(avisos)
-                Dim consolidado = CType(Campo(frm, "dgvConsolidado"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
-                Assert.Equal("PT001", CStr(consolidado.Single().Cells(0).Value).Trim)
-                Assert.Equal(16D, CDec(consolidado(0).Cells(2).Value))
-                Assert.Equal(16D, CDec(consolidado(0).Cells(3).Value))
-            End Using
+            End Sub)
+            Assert.Empty(avisos)
+            Dim hoja = LibrosDesde(inicio).Select(Function(l) l.Worksheets.First()).Single(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = "Consolidado"))
+            Assert.Equal({10.0, 6.0}, hoja.RowsUsed().Where(Function(r) r.Cell(2).GetString() = "PT001").Select(Function(r) r.Cell(4).GetDouble()))
+            Dim consolidado = hoja.RowsUsed().Single(Function(r) r.Cell(1).GetString() = "PT001")
+            Assert.Equal(16.0, consolidado.Cell(3).GetDouble())
+            Assert.Equal(16.0, consolidado.Cell(4).GetDouble())
         Finally
             BorraOrdenes()
         End Try
@@ -202,30 +204,36 @@ Public Class ReportesTests
         End Try
     End Sub
 
-    ' Trabajo: Órdenes para seguimiento (FrmRptIng24) por rango de folios: Aceptar (antes "Conversion
-    ' from string OP to Boolean") da una hoja por orden en el libro y su PDF.
+    ' Trabajo: Órdenes para seguimiento (FrmRptIng24) desde el menú, rango de folios: una hoja por
+    ' orden en el libro y su PDF, cada hoja con la orden, su producto y su cantidad entrada (6.5) en la
+    ' información y, bajo los encabezados de la estructura, el producto y su materia prima con 12.
     <Fact>
-    Public Sub SeguimientoPorRangoDeFoliosDaUnaHojaPorOrden()
+    Public Sub SeguimientoPorRangoDeFoliosDaUnaHojaPorOrdenConSusCifras()
         AbreEmpresaDemo()
         SiembraOrdenes()
+        Sql("UPDATE planea_produccion SET ent_prod = 6.5 WHERE orden = 9565 AND padre = '0'")
         Dim avisos As New List(Of String)
         Try
             LibroDelReporte("rpt9564", "OrdenSeguimiento*",
                 Sub()
-                    Using t As Timer = CierraAvisos(avisos), frm As New FrmRptIng24
-                        frm.Show()
+                    EnLaOpcion(Of FrmRptIng24)("M75009", avisos, Sub(frm)
                         CType(Campo(frm, "rdbFolio"), RadioButton).Checked = True
                         Dim ini As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), fin As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
                         ini.SelectedIndex = ini.FindStringExact("9564")
                         fin.SelectedIndex = fin.FindStringExact("9565")
                         Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-                        frm.Hide()
-                    End Using
+                    End Sub)
                     Assert.Empty(avisos)
                 End Sub,
                 Sub(libro)
                     Assert.Contains("9564->OP", libro.Worksheets.Select(Function(h) h.Name))
-                    Assert.Contains("9565-P01-000000001->OP", libro.Worksheets.Select(Function(h) h.Name))
+                    Dim hoja = libro.Worksheet("9565-P01-000000001->OP")
+                    Assert.Equal("9565-P01-000000001->OP", hoja.Cell("B8").GetString())
+                    Assert.Equal({"PT001", "PRODUCTO TERMINADO UNO"}, {hoja.Cell("J8").GetString(), hoja.Cell("J9").GetString()})
+                    Assert.Equal(6.5, hoja.Cell("J11").GetDouble())
+                    Assert.Equal({"Código", "PT001", "MP001"}, {15, 16, 17}.Select(Function(r) hoja.Cell(r, 9).GetString()))
+                    Assert.Equal({"PRODUCTO TERMINADO UNO", "PIEZA", "MATERIA PRIMA UNO", "KILOGRAMO"}, {16, 17}.SelectMany(Function(r) {hoja.Cell(r, 10).GetString(), hoja.Cell(r, 11).GetString()}))
+                    Assert.Equal({6.5, 12.0}, {16, 17}.Select(Function(r) hoja.Cell(r, 12).GetDouble()))
                 End Sub)
         Finally
             BorraOrdenes()
@@ -292,42 +300,53 @@ Public Class ReportesTests
         End Try
     End Sub
 
-    ' Trabajo: Nómina por operario (FrmRptDsj01) al primer Aceptar con el rango de operarios que trae
-    ' al abrir (antes incidencia empezaba en 65539 y se negaba): el libro sale (antes quedaba en un
-    ' Excel oculto) con 10 piezas a 2.5 = 25.
+    ' Trabajo: Nómina General y Nómina por Operario (FrmRptDsj01), cada una desde su opción del menú,
+    ' al primer Aceptar con el rango de dos operarios, uno de código con letras (R9566: 10 piezas en la
+    ' orden 9564 y 4 en la de folio con letras, a 2.5) y otro numérico (9567: 6 piezas). La general da
+    ' un renglón por operario con código, unidades y pago; la de operario un encabezado por operario
+    ' sobre sus renglones (antes "Conversion from string R9566 to Double", o el encabezado en cada renglón).
     <Fact>
-    Public Sub NominaPorOperarioSaleEnElLibroAlPrimerAceptar()
+    Public Sub NominaGeneralYPorOperarioDesdeElMenuConCodigosDeLetras()
         AbreEmpresaDemo()
         Dim idents As Integer() = SiembraOrdenes()
-        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper) VALUES (9566, '9566', 'OPERARIO 9566')")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper) VALUES (9566, 'R9566', 'OPERARIO R'), (9567, '9567', 'OPERARIO 9567')")
         Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act) VALUES (9567, 'ACT9567', 'CORTAR', 2.5, 3, 1)")
         Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, proceso) VALUES (9568, 'M9568', 'MOLDE 9568', 'P9569')")
         Sql("INSERT INTO tblasignacion (idasig, idmolde, idactivida, secuencia, costo, idprodu01) VALUES (9568, 9568, 9567, 1, 2.5, 1)")
-        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon) VALUES (9566, @p0, 1, 9567, 10, 1)", idents(0))
-        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, cupones, fecha, fechatra, horacap) VALUES (9566, 9566, 9566, 9566, @p0, @p0, '10:00')", New Date(2030, 3, 5))
+        For Each c As Object() In {New Object() {9566, idents(0), 10, 9566}, New Object() {9567, idents(1), 4, 9566}, New Object() {9568, idents(0), 6, 9567}}
+            Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon) VALUES (@p0, @p1, 1, 9567, @p2, 1)", c(0), c(1), c(2))
+            Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, cupones, fecha, fechatra, horacap) VALUES (@p0, @p0, @p1, @p0, @p2, @p2, '10:00')", c(0), c(3), New Date(2030, 3, 5))
+        Next
         Dim avisos As New List(Of String)
         Dim inicio As Date = Now.AddSeconds(-1)
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj01
-                frm.Show()
-                CType(Campo(frm, "chkOperario"), CheckBox).Checked = True
-                CType(Campo(frm, "txtOperarioIniId"), TextBox).Text = "9566"
-                CType(Campo(frm, "txtOperarioFinId"), TextBox).Text = "9566"
-                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-                frm.Hide()
-            End Using
+            For Each opcion As String In {"Nómina General", "Nómina por Operario"}
+                EnLaOpcion(Of FrmRptDsj01)("M75004", avisos, Sub(frm)
+                    Assert.Equal(opcion, frm.lblTitulo.Text)
+                    frm.chkOperario.Checked = True
+                    frm.txtOperarioIniId.Text = "9566"
+                    frm.txtOperarioFinId.Text = "9567"
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                End Sub, opcion)
+            Next
             Assert.Empty(avisos)
-            Dim hoja = LibrosDesde(inicio).Select(Function(l) l.Worksheets.First()).Single(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = "OPERARIO 9566"))
-            Dim fila = hoja.RowsUsed().Single(Function(r) r.Cell(5).GetString() = "OPERARIO 9566")
-            Assert.Equal(10.0, fila.Cell(7).GetDouble())
-            Assert.Equal(25.0, fila.Cell(9).GetDouble())
+            Dim hojas = LibrosDesde(inicio).Select(Function(l) l.Worksheets.First()).Where(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = "OPERARIO R")).ToList()
+            Dim general = hojas.Single(Function(h) h.Cell(3, 3).GetString() = "Nombre del Operario")
+            Dim fila = general.RowsUsed().Single(Function(r) r.Cell(2).GetString() = "R9566")
+            Assert.Equal({14.0, 35.0}, {fila.Cell(4).GetDouble(), fila.Cell(5).GetDouble()})
+            fila = general.RowsUsed().Single(Function(r) r.Cell(2).GetString() = "9567")
+            Assert.Equal({6.0, 15.0}, {fila.Cell(4).GetDouble(), fila.Cell(5).GetDouble()})
+            Dim porOperario = hojas.Single(Function(h) h.Cell(3, 3).GetString() = "Nombre de Actividad")
+            Dim filas = porOperario.RowsUsed().Where(Function(r) r.RowNumber() >= 3).Select(Function(r) r.Cell(3).GetString()).ToList()
+            Assert.Equal({"Nombre de Actividad", "CORTAR", "Nombre de Actividad", "CORTAR", "CORTAR"}, filas)
+            Assert.Equal({10.0, 6.0, 4.0}, porOperario.RowsUsed().Where(Function(r) r.Cell(3).GetString() = "CORTAR").Select(Function(r) r.Cell(7).GetDouble()).OrderByDescending(Function(n) n))
         Finally
-            Sql("DELETE FROM tblcapturaoper WHERE ident = 9566")
-            Sql("DELETE FROM tblcupones WHERE id = 9566")
+            Sql("DELETE FROM tblcapturaoper WHERE ident IN (9566, 9567, 9568)")
+            Sql("DELETE FROM tblcupones WHERE id IN (9566, 9567, 9568)")
             Sql("DELETE FROM tblasignacion WHERE idasig = 9568")
             Sql("DELETE FROM moldes WHERE id_molde = 9568")
             Sql("DELETE FROM tblactividades WHERE idactivid = 9567")
-            Sql("DELETE FROM tbloperarios WHERE idoperario = 9566")
+            Sql("DELETE FROM tbloperarios WHERE idoperario IN (9566, 9567)")
             BorraOrdenes()
         End Try
     End Sub

@@ -251,7 +251,7 @@ Partial Public Class FrmRptIng24
                             .BorderAround(Type.Missing, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
                         End With
 
-                        ' Columns E to H of this row are only bordered and stay empty.
+                        ' Columns A to H of this row are only bordered and stay empty.
                         With LibroTrabajo.Range(LibroTrabajo.Cells(iRenglon, 5), LibroTrabajo.Cells(iRenglon, 5))
                             .BorderAround(Type.Missing, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
                         End With
@@ -327,7 +327,7 @@ Partial Public Class FrmRptIng24
                     .NumberFormat = sFormato
                 End With
 
-                ' Column D holds the order quantity, which got sFormato at sheet setup.
+                ' Column D got sFormato at sheet setup; the quantities sit in L:V (above).
                 With LibroTrabajo.Columns("D:D")
                     .HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
                 End With

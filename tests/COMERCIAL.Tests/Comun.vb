@@ -142,14 +142,15 @@ Module Comun
 
     ' Como el usuario: la opción "nombre" del menú principal abre su forma (modal); con ella abierta corre
     ' el trabajo y la cierra. Los avisos se cierran y guardan; un fallo del trabajo se vuelve a lanzar.
-    ' Entre opciones del mismo nombre (un permiso) elige la del texto dado.
+    ' Entre opciones del mismo nombre (un permiso) elige la del texto dado; la forma es la que la opción abre
+    ' (modal), no otra de su clase que otra prueba dejó oculta.
     Sub EnLaOpcion(Of T As Form)(nombre As String, avisos As List(Of String), trabajo As Action(Of T), Optional texto As String = Nothing)
         Dim opcion As ToolStripMenuItem = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.tsmPrincipal.Items.OfType(Of ToolStripMenuItem)().
             SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(i) i.Name = nombre AndAlso (texto Is Nothing OrElse i.Text = texto))
         Dim hecho As Boolean = False, falla As Exception = Nothing
         Using abre As New Timer With {.Interval = 300}
             AddHandler abre.Tick, Sub()
-                                        Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                        Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Modal)
                                         If frm Is Nothing Then Exit Sub
                                         abre.Stop()
                                         Try

@@ -296,8 +296,8 @@ Partial Public Class FrmCmp01
             'inspeccionar si ya ha sido guardado el documento
             If Not arrOrden Is Nothing Then
                 ' lblContDoctos shows a 1-based position, so subtracting one gives the row in
-                ' arrOrden.
-                If arrOrden(CInt(Me.lblContDoctos.Text) - 1, 1) = "SI" Then
+                ' arrOrden; column 0 is the saved mark that the save below writes.
+                If arrOrden(CInt(Me.lblContDoctos.Text) - 1, 0) = "SI" Then
                     MsgBox("El documento ya ha sido guardado")
                     Exit Sub
                 End If
@@ -339,7 +339,7 @@ Partial Public Class FrmCmp01
                 End If
 
                 'indicar que el documento de debe cargar ya ha sido guardado
-                arrOrden(CInt(Me.lblContDoctos.Text) - 1, 0) = "SI"   'para cuando se guarde un buscador de documentos
+                If arrOrden IsNot Nothing Then arrOrden(CInt(Me.lblContDoctos.Text) - 1, 0) = "SI"   'para cuando se guarde un buscador de documentos
 
                 LblEdo.Text = "Documento guardado"
             Else

@@ -10,42 +10,42 @@ Partial Public Class FrmCmp01
 
             ' dtPedido holds one row per item line with the header columns repeated, so header
             ' fields come from row 0 and the loop below reads every row.
-            TxtCodigo.Text = dtPedido(0)("Cnumerom01").ToString.Trim
-            TxtNombre.Text = dtPedido(0)("Crazons01").ToString.Trim
-            txtMoneda.Text = dtPedido(0)("Cmoneda").ToString.Trim
-            txtTipo.Text = FormatNumber(dtPedido(0)("Idmoneda").ToString.Trim, 4, False, False, False)
+            TxtCodigo.Text = dtPedido(0)("Ccodigoc01").ToString.Trim
+            TxtNombre.Text = dtPedido(0)("Crazonso01").ToString.Trim
+            txtMoneda.Text = dtPedido(0)("Cnombrem01").ToString.Trim
+            txtTipo.Text = FormatNumber(dtPedido(0)("Ctipocam01").ToString.Trim, 4, False, False, False)
 
             ' The string is converted to a date under the current culture; an empty or unparseable
             ' value throws here.
             dtpFechaPed.Value = dtPedido(0)("Cfecha").ToString.Trim
-            dtpfechaVen.Value = dtPedido(0)("CFECHAVENCIMIENTO").ToString.Trim
-            dtpFechaEnt.Value = dtPedido(0)("CFECHAENTREGA").ToString.Trim
-            Txtserie.Text = dtPedido(0)("CSERIEDOCUMENTO").ToString.Trim
-            dIdPedido = dtPedido(0)("Cfolio").ToString.Trim
+            dtpfechaVen.Value = dtPedido(0)("Cfechave01").ToString.Trim
+            dtpFechaEnt.Value = dtPedido(0)("Cfechaen01").ToString.Trim
+            Txtserie.Text = dtPedido(0)("Cseriedo01").ToString.Trim
+            dIdPedido = dtPedido(0)("Ciddocum01").ToString.Trim
 
-            txtobserv.Text = dtPedido(0)("COBSERVACIONES").ToString.Trim
+            txtobserv.Text = dtPedido(0)("Cobserva01").ToString.Trim
 
-            txtRef.Text = dtPedido(0)("CREFERENCIA").ToString.Trim
-            txtExt1.Text = dtPedido(0)("CTEXTOEXTRA1").ToString.Trim
-            txtExt2.Text = dtPedido(0)("CTEXTOEXTRA2").ToString.Trim
-            txtExt3.Text = dtPedido(0)("CTEXTOEXTRA3").ToString.Trim
-            txtImp1.Text = dtPedido(0)("CIMPORTEEXTRA1").ToString.Trim
-            txtImp2.Text = dtPedido(0)("CIMPORTEEXTRA2").ToString.Trim
-            txtImp3.Text = dtPedido(0)("CIMPORTEEXTRA3").ToString.Trim
+            txtRef.Text = dtPedido(0)("Creferen01").ToString.Trim
+            txtExt1.Text = dtPedido(0)("Ctextoex01").ToString.Trim
+            txtExt2.Text = dtPedido(0)("Ctextoex02").ToString.Trim
+            txtExt3.Text = dtPedido(0)("Ctextoex03").ToString.Trim
+            txtImp1.Text = dtPedido(0)("Cimporte01").ToString.Trim
+            txtImp2.Text = dtPedido(0)("Cimporte02").ToString.Trim
+            txtImp3.Text = dtPedido(0)("Cimporte03").ToString.Trim
 
 
             ' picRef shows only when at least one of these eight fields is non-empty; if all are
             ' blank, the joined string is "" and the icon stays hidden.
             Dim sConsultarLista As String() = New String(7) {}
-            sConsultarLista(0) = dtPedido(0)("CTEXTOEXTRA1").ToString.Trim
-            sConsultarLista(1) = dtPedido(0)("CTEXTOEXTRA2").ToString.Trim
-            sConsultarLista(2) = dtPedido(0)("CFECHAEXTRA").ToString.Trim
-            sConsultarLista(3) = dtPedido(0)("CREFERENCIA").ToString.Trim
+            sConsultarLista(0) = dtPedido(0)("Ctextoex01").ToString.Trim
+            sConsultarLista(1) = dtPedido(0)("Ctextoex02").ToString.Trim
+            sConsultarLista(2) = dtPedido(0)("Cfechaex01").ToString.Trim
+            sConsultarLista(3) = dtPedido(0)("Creferen01").ToString.Trim
 
-            sConsultarLista(4) = dtPedido(0)("CTEXTOEXTRA1").ToString.Trim
-            sConsultarLista(5) = dtPedido(0)("CIMPORTEEXTRA1").ToString.Trim
-            sConsultarLista(6) = dtPedido(0)("CIMPORTEEXTRA2").ToString.Trim
-            sConsultarLista(7) = dtPedido(0)("CTEXTOEXTRA3").ToString.Trim
+            sConsultarLista(4) = dtPedido(0)("Ctextoex01").ToString.Trim
+            sConsultarLista(5) = dtPedido(0)("Cimporte01").ToString.Trim
+            sConsultarLista(6) = dtPedido(0)("Cimporte02").ToString.Trim
+            sConsultarLista(7) = dtPedido(0)("Ctextoex03").ToString.Trim
 
             Dim sConsulta As String = String.Concat(sConsultarLista)
             If CStr(sConsulta) <> "" Then
@@ -54,12 +54,12 @@ Partial Public Class FrmCmp01
                 picRef.Visible = False
             End If
 
-            txtSub.Text = FormatNumber(dtPedido(0)("CPENDIENTE").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
+            txtSub.Text = FormatNumber(dtPedido(0)("Cneto").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
             ' Unlike its neighbours, this shows a leading zero, parentheses for negatives and
             ' digit grouping, e.g. -1234.5 with 2 decimals gives "(1,234.50)".
-            txtIva.Text = FormatNumber(dtPedido(0)("CTIPOCAMBIO").ToString.Trim, OdbConnection.iDecimalesUnidades, True, True, True)
-            txtTotal.Text = FormatNumber(dtPedido(0)("CIMPORTE").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
-            txtDesc.Text = FormatNumber(dtPedido(0)("CIMPORTEEXTRA2").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
+            txtIva.Text = FormatNumber(dtPedido(0)("Cimpuesto1").ToString.Trim, OdbConnection.iDecimalesUnidades, True, True, True)
+            txtTotal.Text = FormatNumber(dtPedido(0)("Ctotal").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
+            txtDesc.Text = FormatNumber(dtPedido(0)("Cdescuen01").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
 
             lblEstado.Visible = False
             If dtPedido(0)("CIMPRESO").ToString.Trim = "1" Then
@@ -68,14 +68,12 @@ Partial Public Class FrmCmp01
                 lblEstado.Text = ""
             End If
 
-            Dim soc As String = dtPedido(0)("CSECCIONCOMPRA")
-            Dim eje As String = dtPedido(0)("CREFERENCIASEC")
-            ' The amount still pending, for example 1000 - 1000 = 0. CDbl throws if either column
-            ' is DBNull.
-            Dim diferencia As Double = CDbl(dtPedido(0)("CIMPORTE")) - CDbl(dtPedido(0)("CPENDIENTE"))
+            ' Total less subtotal, as the boxes above show them. CDbl throws if either column is
+            ' DBNull.
+            Dim diferencia As Double = CDbl(dtPedido(0)("Ctotal")) - CDbl(dtPedido(0)("Cneto"))
 
             ' A cancelled document overwrites the "Impreso/" text set above.
-            If CDbl(dtPedido(0)("CTIPODOC")) = 1 Then
+            If CDbl(dtPedido(0)("CCANCELADO")) = 1 Then
                 lblEstado.Text = "Documento Cancelado"
             ElseIf diferencia = 0 Then
 
@@ -83,7 +81,7 @@ Partial Public Class FrmCmp01
 
             End If
 
-            txtTotalProd.Text = FormatNumber(dtPedido(0)("CIMPORTE"), decCantidad, False, False, False)
+            txtTotalProd.Text = FormatNumber(dtPedido(0)("CTOTALUN01"), decCantidad, False, False, False)
 
             Dim j As Integer
             Dim sid As String
@@ -95,29 +93,29 @@ Partial Public Class FrmCmp01
                     DgvCompras(Ccodigo.Index, j).Value = dtPedido(j)("CCODIGOP01").ToString.Trim
 
                     DgvCompras(Cnombre.Index, j).Value = dtPedido(j)("CNOMBREP01").ToString.Trim
-                    DgvCompras(Ccantidad.Index, j).Value = FormatNumber(dtPedido(j)("CENTREGADOS").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
+                    DgvCompras(Ccantidad.Index, j).Value = FormatNumber(dtPedido(j)("Cunidades").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
 
 
                     DgvCompras(Cprecio.Index, j).Value = FormatNumber(dtPedido(j)("CPRECIO").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.True, TriState.False)
 
-                    DgvCompras(Calmacen.Index, j).Value = dtPedido(j)("CILOCALIZACION").ToString.Trim
-                    DgvCompras(Cunidad.Index, j).Value = dtPedido(j)("Cunidad").ToString.Trim
+                    DgvCompras(Calmacen.Index, j).Value = dtPedido(j)("Ccodigoa01").ToString.Trim
+                    DgvCompras(Cunidad.Index, j).Value = dtPedido(j)("CNOMBREU01").ToString.Trim
 
-                    DgvCompras(Cneto.Index, j).Value = FormatNumber(dtPedido(j)("CTOTALUNIDADES").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.UseDefault)
-                    DgvCompras(CIva.Index, j).Value = FormatNumber(dtPedido(j)("CIMPUESTO1").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.True)
-                    DgvCompras(Ctotal.Index, j).Value = FormatNumber(dtPedido(j)("CIMPORTE").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.True)
+                    DgvCompras(Cneto.Index, j).Value = FormatNumber(dtPedido(j)("Cneto1").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.UseDefault)
+                    DgvCompras(CIva.Index, j).Value = FormatNumber(dtPedido(j)("Cimpuesto11").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.True)
+                    DgvCompras(Ctotal.Index, j).Value = FormatNumber(dtPedido(j)("Ctotal1").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.True)
 
 
-                    sid = dtPedido(j)("CIDDOCTO").ToString.Trim
-                    DgvCompras(CidMov.Index, j).Value = dtPedido(j)("CLOTE").ToString.Trim
+                    sid = dtPedido(j)("Ciddocum01").ToString.Trim
+                    DgvCompras(CidMov.Index, j).Value = dtPedido(j)("Cidmovim01").ToString.Trim
                     ' CDate throws on an empty or unparseable payment date, which stops the fill
                     ' partway through the grid.
-                    DgvCompras(Cfechaext.Index, j).Value = FormatDateTime(CDate(dtPedido(j)("CFECHAPAG").ToString.Trim), DateFormat.ShortDate)
-                    DgvCompras(Cobserv.Index, j).Value = dtPedido(j)("COBSERVACIONES1").ToString.Trim
-                    DgvCompras(Cdescuento2.Index, j).Value = FormatNumber(dtPedido(j)("CIMPORTEEXTRA4").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                    DgvCompras(Cfechaext.Index, j).Value = FormatDateTime(CDate(dtPedido(j)("Cfechaex01").ToString.Trim), DateFormat.ShortDate)
+                    DgvCompras(Cobserv.Index, j).Value = dtPedido(j)("Cobserva011").ToString.Trim
+                    DgvCompras(Cdescuento2.Index, j).Value = FormatNumber(dtPedido(j)("Cdescuen011").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
                     ' The "%" suffix makes this cell text, so reading it back as a number needs
                     ' the sign removed.
-                    DgvCompras(Cdescuento1.Index, j).Value = FormatNumber(dtPedido(j)("CIMPORTEEXTRA3").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.False, TriState.UseDefault, TriState.UseDefault) & "%"
+                    DgvCompras(Cdescuento1.Index, j).Value = FormatNumber(dtPedido(j)("Cporcent06").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.False, TriState.UseDefault, TriState.UseDefault) & "%"
 
                 Next
             Else

@@ -86,6 +86,7 @@ Partial Public Class FrmCmp01
             sCodProv.Clear()
             ' This gives a 1 by 16 array and drops any earlier contents.
             ReDim arrOrden(0, 15)
+            lblContDoctos.Text = "1" : lblTotalDoctos.Text = "1"
             dtpFechaPed.Value = Now
 
         Catch ex As Exception
@@ -348,10 +349,8 @@ Partial Public Class FrmCmp01
     End Function
     Private Sub totalProd()
         Dim total As Double
-        ' The last grid row is left out of the sum, so with one row or none the loop never runs
-        ' and the text box keeps its previous value. Quantities 2, 3 and 5 above a blank last row
-        ' give 10.
-        For cont As Integer = 0 To DgvCompras.RowCount - 2
+        ' Every row's quantity is added (a blank row adds nothing): quantities 25 and 3 give 28.
+        For cont As Integer = 0 To DgvCompras.RowCount - 1
             total += DgvCompras.Item("Ccantidad", cont).Value
             txtTotalProd.Text = FormatNumber(total, iDecimalesUnidades)
         Next

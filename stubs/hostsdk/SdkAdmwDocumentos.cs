@@ -97,6 +97,7 @@ namespace HostSdk
                     { "CAFECTADO", aAfecta }, { "CSISTORIG", aSistemaOrigen }, { "CCANCELADO", 0 }, { "CIMPRESO", 0 },
                     { "CTOTALUNIDADES", 0 }, { "CIDCLIENTEPROVEEDOR", 0 }, { "CIDAGENTE", 0 }
                 };
+                datos["CFECHAVENCIMIENTO"] = datos["CFECHAENTREGARECEPCION"] = datos["CFECHA"];
                 int e = Cliente(aCodigoCteProv, datos);
                 if (e == 0) e = Agente(aCodigoAgente, datos);
                 if (e != 0) return e;
@@ -104,6 +105,7 @@ namespace HostSdk
                 datos["CIDDOCUMENTO"] = id;
                 Inserta("admDocumentos", datos);
                 Ejecuta("UPDATE admConceptos SET CNOFOLIO = @p0 WHERE CIDCONCEPTODOCUMENTO = @p1 AND CNOFOLIO < @p0", folio, c[0]);
+                Ejecuta("UPDATE admDocumentosModelo SET CNOFOLIO = @p0 WHERE CIDDOCUMENTODE = @p1 AND CNOFOLIO < @p0", folio, c[1]);
                 idDocumento = id; idMovimiento = 0;
                 return 0;
             });
@@ -266,6 +268,7 @@ namespace HostSdk
                 datos["CIDDOCUMENTO"] = id;
                 Inserta("admDocumentos", datos);
                 Ejecuta("UPDATE admConceptos SET CNOFOLIO = @p0 WHERE CIDCONCEPTODOCUMENTO = @p1 AND CNOFOLIO < @p0", folio, c[0]);
+                Ejecuta("UPDATE admDocumentosModelo SET CNOFOLIO = @p0 WHERE CIDDOCUMENTODE = @p1 AND CNOFOLIO < @p0", folio, c[1]);
                 idDocumento = id; datosDoc = null;
                 return 0;
             });
@@ -332,11 +335,13 @@ namespace HostSdk
                     { "CNUMEROMOVIMIENTO", aConsecutivo }, { "CIDPRODUCTO", p[0] }, { "CIDALMACEN", idAlmacen },
                     { "CIDUNIDAD", p[1] ?? 0 }, { "CUNIDADES", aUnidades }, { "CUNIDADESCAPTURADAS", aUnidades },
                     { "CUNIDADESPENDIENTES", aUnidades }, { "CPRECIO", aPrecio }, { "CPRECIOCAPTURADO", aPrecio },
-                    { "CCOSTOCAPTURADO", aCosto }, { "CNETO", aUnidades * aPrecio }, { "CREFERENCIA", Texto(aReferencia) },
-                    { "CFECHA", d[1] ?? DateTime.Today }, { "CIDMOVTOOWNER", 0 }, { "CIDMOVTOORIGEN", 0 },
+                    { "CCOSTOCAPTURADO", aCosto }, { "CNETO", aUnidades * aPrecio }, { "CTOTAL", aUnidades * aPrecio }, { "CREFERENCIA", Texto(aReferencia) },
+                    { "CFECHA", d[1] ?? DateTime.Today }, { "CFECHAEXTRA", d[1] ?? DateTime.Today }, { "CIDMOVTOOWNER", 0 }, { "CIDMOVTOORIGEN", 0 },
                     { "CAFECTAEXISTENCIA", AfectaExistencia(d[0]) }
                 };
                 Inserta("admMovimientos", datos);
+                Ejecuta("UPDATE admDocumentos SET CNETO = (SELECT SUM(CNETO) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
+                        "CTOTALUNIDADES = (SELECT SUM(CUNIDADES) FROM admMovimientos WHERE CIDDOCUMENTO = @p0) WHERE CIDDOCUMENTO = @p0", aIdDocumento);
                 idDocumento = aIdDocumento; idMovimiento = id; datosMov = null;
                 return 0;
             });

@@ -185,19 +185,20 @@ Public Class ComprasEmbarquesTests
         OdbConnection.lDatosComp.Clear()
         OdbConnection.lDatosComp.Add(Partida("PRV9", "MP001", 12.75))
         Try
-            Dim frm As New FrmCmp01
-            frm.Show()
-            CType(Campo(frm, "cmbConceptoCom"), ComboBox).SelectedValue = "OC9"
-            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)   ' MRP: un solo proveedor, sin escoger
-            Assert.Equal("PROVEEDOR PRUEBA", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
-            Assert.Equal("1.00", CType(Campo(frm, "txtTipo"), TextBox).Text)
-            Using avisos As Timer = AceptaAvisos()   ' "El documento: N se cargo correctamente"
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                ' Guardar vuelve a leer la órden en bgwLlenar, por la conexión compartida.
-                Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
-                Do While lector.IsBusy
-                    Application.DoEvents()
-                Loop
+            Using frm As New FrmCmp01   ' cerrada al final: la opción del menú abre otra
+                frm.Show()
+                CType(Campo(frm, "cmbConceptoCom"), ComboBox).SelectedValue = "OC9"
+                Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)   ' MRP: un solo proveedor, sin escoger
+                Assert.Equal("PROVEEDOR PRUEBA", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
+                Assert.Equal("1.00", CType(Campo(frm, "txtTipo"), TextBox).Text)
+                Using avisos As Timer = AceptaAvisos()   ' "El documento: N se cargo correctamente"
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    ' Guardar vuelve a leer la órden en bgwLlenar, por la conexión compartida.
+                    Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
+                    Do While lector.IsBusy
+                        Application.DoEvents()
+                    Loop
+                End Using
             End Using
 
             Dim doc As DataTable = Sql("SELECT D.CIDDOCUMENTO, C.CCODIGOCLIENTE FROM admDocumentos D INNER JOIN admClientes C ON D.CIDCLIENTEPROVEEDOR=C.CIDCLIENTEPROVEEDOR WHERE D.CIDCONCEPTODOCUMENTO=@p0", 9133)
@@ -215,45 +216,71 @@ Public Class ComprasEmbarquesTests
     End Sub
 
     Private Shared Sub BorraOrdenManual()
-        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2)")
-        Sql("DELETE FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2")
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341)")
+        Sql("DELETE FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341")
+        Sql("DELETE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=9341")
     End Sub
 
-    ' Órden de compra capturada a mano con el concepto y el proveedor del sembrado: cada partida
-    ' toma el producto de la búsqueda, su precio y cantidad escritos, y Guardar la deja con sus
-    ' dos movimientos en el sistema administrativo.
+    ' Órden de compra desde el menú: Nuevo, el proveedor y dos partidas (producto de la búsqueda,
+    ' cantidad con decimales y precio escritos) dan el total de productos; Guardar la deja en el
+    ' sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar
+    ' la rechaza, y el folio tecleado la abre de nuevo.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
         BorraOrdenManual()
+        Sql("INSERT INTO admClientes (CIDCLIENTEPROVEEDOR, CCODIGOCLIENTE, CRAZONSOCIAL, CRFC, CTIPOCLIENTE, CESTATUS, CIDMONEDA, CIDMONEDA2, CDESCUENTOMOVTO) VALUES (9341,'PRV9341','FERRETERA 9341','FER010101AAA',3,1,1,1,0)")
         Dim avisos As New List(Of String)
+        Dim folio As String = ""
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmCmp01
-                frm.Show()
-                CType(Campo(frm, "TxtCodigo"), TextBox).Text = "P001"
-                Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
-                Assert.Equal("PROVEEDOR DEMO SA DE CV", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
-                Dim compras As DataGridView = CType(Campo(frm, "DgvCompras"), DataGridView)
-                For Each p In {New With {.Codigo = "MP001", .Cantidad = "10", .Precio = "12.5"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = "3.2"}}
-                    If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
-                    Dim fila As Integer = compras.RowCount - 1
-                    compras.CurrentCell = compras.Item(0, fila)
-                    compras.Item(0, fila).Value = p.Codigo
-                    Llama(frm, "obtenerPrd")   ' lo que hace escoger el producto en la búsqueda
-                    compras.Item("Calmacen", fila).Value = "1"
-                    compras.Item("Ccantidad", fila).Value = p.Cantidad
-                    compras.Item("Cprecio", fila).Value = p.Precio
-                    Llama(frm, "calculo", fila)
-                Next
-                Assert.Empty(avisos)
-                Assert.Equal(125.0, CDbl(compras.Item("Cneto", 0).Value))
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
-                Espera(Function() Not lector.IsBusy)
-            End Using
-            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=2 ORDER BY M.CIDPRODUCTO")
+            EnLaOpcion(Of FrmCmp01)("M20001", avisos,
+                Sub(frm)
+                    Dim compras As DataGridView = CType(Campo(frm, "DgvCompras"), DataGridView)
+                    Dim escribe = Sub(columna As String, fila As Integer, valor As String)
+                                      compras.CurrentCell = compras.Item(columna, fila)
+                                      compras.CurrentCell.Value = valor
+                                      frm.GetType().GetField("columna", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, compras.CurrentCell.ColumnIndex)
+                                      Llama(frm, "DgvCompras_CellEndEdit", compras, New DataGridViewCellEventArgs(compras.CurrentCell.ColumnIndex, fila))
+                                  End Sub
+                    Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
+                    Llama(frm, "TsbNuevo_Click", frm, EventArgs.Empty)
+                    folio = CType(Campo(frm, "txtFolio"), TextBox).Text
+                    CType(Campo(frm, "TxtCodigo"), TextBox).Text = "PRV9341"
+                    Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
+                    Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
+                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "10.5", .Precio = "12.5"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = "3.2"}}
+                        If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
+                        Dim fila As Integer = compras.RowCount - 1
+                        compras.CurrentCell = compras.Item(0, fila)
+                        compras.Item(0, fila).Value = p.Codigo
+                        Llama(frm, "obtenerPrd")   ' lo que hace escoger el producto en la búsqueda
+                        escribe("Calmacen", fila, "1")
+                        escribe("Ccantidad", fila, p.Cantidad)
+                        escribe("Cprecio", fila, p.Precio)
+                    Next
+                    Assert.Empty(avisos)
+                    Assert.Equal(131.25, CDbl(compras.Item("Cneto", 0).Value))
+                    Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Espera(Function() Not lector.IsBusy)
+                    Assert.Equal({"El documento: " & folio & " se cargo correctamente"}, avisos)
+                    Assert.Equal("PRV9341", CType(Campo(frm, "TxtCodigo"), TextBox).Text)   ' la órden guardada, otra vez en pantalla
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                    Assert.Equal("El documento ya ha sido guardado", avisos.Last())
+
+                    Llama(frm, "tsbCancelar_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "txtFolio"), TextBox).Text = folio
+                    Llama(frm, "txtFolio_LostFocus", frm, EventArgs.Empty)
+                    Espera(Function() Not lector.IsBusy)
+                    Assert.Equal(2, avisos.Count)
+                    Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text)
+                    Assert.Equal({"MP001", "MP002"}, compras.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Ccodigo").Value)).Where(Function(c) c <> "").OrderBy(Function(c) c).ToArray())
+                    Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                End Sub)
+            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
             Assert.Equal(2, mov.Rows.Count)
-            Assert.Equal({10.0, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
+            Assert.Equal({10.5, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
             Assert.Equal(12.5, CDbl(mov.Rows(0)("CPRECIO")))
         Finally
             BorraOrdenManual()

@@ -208,6 +208,7 @@ Partial Public Class FrmCmp01
             DgvCompras.Item(CporcenIva.Index, i).Value = FormatNumber(iva, 0, TriState.True, TriState.False, TriState.True) & "%"
             calculo(i)
         Next
+        totalProd()
         LblEdo.Text = If(arrOrden(n - 1, 0) = "SI", "Documento guardado", "")
     End Sub
 

@@ -146,18 +146,6 @@ Public Class ComprasEmbarquesTests
             OdbConnection.lDatosComp.Clear()
         End Try
     End Sub
-    ' Acepta los avisos modales (MsgBox) como lo haría el usuario: el timer corre dentro del ciclo
-    ' de mensajes del aviso y lo cierra.
-    Private Shared Function AceptaAvisos() As Timer
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name.Contains("MessageBox") Then f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     Private Shared Sub BorraOrdenDePrueba()
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=@p0)", 9133)
@@ -191,7 +179,9 @@ Public Class ComprasEmbarquesTests
                 Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)   ' MRP: un solo proveedor, sin escoger
                 Assert.Equal("PROVEEDOR PRUEBA", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
                 Assert.Equal("1.00", CType(Campo(frm, "txtTipo"), TextBox).Text)
-                Using avisos As Timer = AceptaAvisos()   ' "El documento: N se cargo correctamente"
+                Assert.Equal(10.0, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                Dim avisos As New List(Of String)
+                Using t As Timer = CierraAvisos(avisos)
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     ' Guardar vuelve a leer la órden en bgwLlenar, por la conexión compartida.
                     Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
@@ -199,6 +189,7 @@ Public Class ComprasEmbarquesTests
                         Application.DoEvents()
                     Loop
                 End Using
+                Assert.Equal("El documento: 1 se cargo correctamente", avisos.Single())
             End Using
 
             Dim doc As DataTable = Sql("SELECT D.CIDDOCUMENTO, C.CCODIGOCLIENTE FROM admDocumentos D INNER JOIN admClientes C ON D.CIDCLIENTEPROVEEDOR=C.CIDCLIENTEPROVEEDOR WHERE D.CIDCONCEPTODOCUMENTO=@p0", 9133)

@@ -62,7 +62,7 @@ Public Class FrmEmb03
     End Sub
 
     Private Sub txtNocircula_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNocircula.KeyPress
-        ICLSLlenaControl.Enteros(e, txtNocircula, True)
+        ICLSLlenaControl.Enteros(e, txtNocircula, 1)
 
     End Sub
 

@@ -14,27 +14,43 @@ Public Class ComprasEmbarquesTests
         OdbConnection.iDecimalesPrecioVenta = 2
     End Sub
 
+    ' Unidades de Embarques desde el menú: Nuevo, los datos y el día de "no circula" tecleado (un solo
+    ' dígito) y Guardar dejan la unidad en el catálogo con el estado escogido.
     <Fact>
     Public Sub UnidadDeEmbarqueNuevaSeGuardaEnElCatalogo()
         AbreEmpresaDemo()
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
-        If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=30").Rows.Count = 0 Then
-            Sql("INSERT INTO tblconceptostk VALUES (1, 'D', 'Disponible', 'Embarques', 30, 0)")
-        End If
-        Dim frm As New FrmEmb03
-        frm.Show()
-        Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
-        CType(Campo(frm, "txtIdTrans"), TextBox).Text = "9131"
-        CType(Campo(frm, "txtTrans"), TextBox).Text = "Camión prueba"
-        CType(Campo(frm, "txtPlacas"), TextBox).Text = "ABC-123"
-        CType(Campo(frm, "txtNocircula"), TextBox).Text = "3"
-        Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-
-        Dim dt As DataTable = Sql("SELECT Nombre, Placas, Nocircula FROM cat_unidades WHERE Unidad=@p0", 9131)
-        Assert.Equal(1, dt.Rows.Count)
-        Assert.Equal("Camión prueba", dt.Rows(0)("Nombre").ToString.Trim)
-        Assert.Equal(3, CInt(dt.Rows(0)("Nocircula")))
-        Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
+        Dim estado As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=30").Rows.Count = 0
+        If estado Then Sql("INSERT INTO tblconceptostk VALUES (1, 'D', 'Disponible', 'Embarques', 30, 0)")
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of FrmEmb03)("M45002", avisos,
+                Sub(frm)
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "txtIdTrans"), TextBox).Text = "9131"
+                    CType(Campo(frm, "txtTrans"), TextBox).Text = "Camión prueba"
+                    CType(Campo(frm, "txtPlacas"), TextBox).Text = "ABC-123"
+                    Dim dia As TextBox = CType(Campo(frm, "txtNocircula"), TextBox)
+                    dia.Text = ""
+                    Dim tecla As New KeyPressEventArgs("3"c)
+                    Llama(frm, "txtNocircula_KeyPress", dia, tecla)
+                    Assert.False(tecla.Handled)   ' el dígito entra
+                    dia.Text = "3"
+                    dia.Select(1, 0)
+                    tecla = New KeyPressEventArgs("4"c)
+                    Llama(frm, "txtNocircula_KeyPress", dia, tecla)
+                    Assert.True(tecla.Handled)    ' un segundo dígito no
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                End Sub)
+            Assert.Empty(avisos)
+            Dim dt As DataTable = Sql("SELECT Nombre, Placas, Nocircula, Estado FROM cat_unidades WHERE Unidad=@p0", 9131)
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal("Camión prueba", dt.Rows(0)("Nombre").ToString.Trim)
+            Assert.Equal(3, CInt(dt.Rows(0)("Nocircula")))
+        Finally
+            Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
+            If estado Then Sql("DELETE FROM tblconceptostk WHERE ctipodoc=30")
+        End Try
     End Sub
 
     ' Dos unidades guardadas una tras otra quedan en la rejilla, y Salir después de guardar cierra

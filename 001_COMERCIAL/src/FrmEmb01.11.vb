@@ -9,7 +9,7 @@ Partial Public Class FrmEmb01
 
             While tot >= 1
 
-                If dgvEmbarques.Rows.Item(ren).Cells(2).Value = True Then
+                If dgvEmbarques.Rows.Item(ren).Cells("dActivo").Value <> True Then   ' only the lines ticked in Mover stay
                     dgvEmbarques.Rows.RemoveAt(ren)
                     ren = 0
                 Else

@@ -259,13 +259,16 @@ Partial Public Class FrmEmb01
         End If
     End Sub
 
-    Private Sub dgvEmbarques_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvEmbarques.Click
+    Private Sub dgvEmbarques_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvEmbarques.CellContentClick
 
         Try
             If dgvEmbarques.RowCount > 0 Then
                 ' Column 21 (Mover) is found by position, so reordering the grid columns changes
-                ' which click toggles backorder.
+                ' which click toggles backorder. This runs on the cell's content click (the grid's
+                ' Click comes before the box toggles) and commits the tick first, so the value read
+                ' is the one the click left.
                 If dgvEmbarques.CurrentCell.ColumnIndex = 21 Then
+                    dgvEmbarques.CommitEdit(DataGridViewDataErrorContexts.Commit)
                     If dgvEmbarques("dActivo", dgvEmbarques.CurrentRow.Index).Value = True Then
                         dgvEmbarques("Backorder", dgvEmbarques.CurrentRow.Index).Value = True
                         ContMov += 1

@@ -1930,7 +1930,7 @@ Partial Class FrmEmb01
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Blue
-        Me.Label11.Location = New System.Drawing.Point(500, 16)
+        Me.Label11.Location = New System.Drawing.Point(366, 46)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(153, 15)
         Me.Label11.TabIndex = 275

@@ -509,6 +509,8 @@ Public Class ComprasEmbarquesTests
         Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'E9821', 1), ('0', 'E9821', 3)")
         Sql("INSERT INTO acumuladolotestk (Cidprodu01, Cunidades, lote, Disponible, Cidalmacen) VALUES (1, 50, @p0, 1, 1), (3, 20, @p1, 1, 1)", "9821" & letra & "01", "9821" & letra & "02")
         Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Camioneta 9821','CM-9821',1,1)", 9821)
+        ' Un motivo de suspensión del catálogo de ventas (FrmGen08 los captura).
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (@p0, 'V', 'Motivo 9821', 'Ventas', 40, 0)", 9821)
         Return agregados
     End Function
 
@@ -520,6 +522,8 @@ Public Class ComprasEmbarquesTests
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", 9821)
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9821)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='P'", 9821)
+        Sql("DELETE FROM seguimientolog WHERE cfolio=@p0 AND tipodoc='P'", 9821)
+        Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=40", 9821)
         Sql("DELETE FROM estruc_producto WHERE codigo='E9821'")
         Sql("DELETE FROM acumuladolotestk WHERE lote LIKE '9821%'")
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9821)
@@ -584,41 +588,73 @@ Public Class ComprasEmbarquesTests
                 Assert.Equal(0, Sql("SELECT folio FROM mov_embarque WHERE folio=@p0", CLng(folio)).Rows.Count)
                 Assert.Equal(0, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0", CLng(folio)).Rows.Count)
                 Assert.Equal(50.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
+
+                ' Suspensión del pedido sin embarques, con la clave del usuario y un motivo: queda en su bitácora (53).
+                avisos.Clear()
+                CType(Campo(hoja, "txtPwd"), TextBox).Text = "admin"
+                Dim motivo As ComboBox = CType(Campo(hoja, "CmbMotivo"), ComboBox)
+                motivo.SelectedIndex = motivo.Items.Cast(Of DataRowView).ToList().FindIndex(Function(o) CInt(o("Ident")) = 9821)
+                Llama(hoja, "ToolStripButton1_Click", hoja, EventArgs.Empty)
+                Assert.Empty(avisos)
+                Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=53 AND observacio=@p0", 9821).Rows.Count)
             End Using
         Finally
             BorraPedidoAEmbarcar(agregados)
         End Try
     End Sub
 
-    ' Mover a folio: las partidas cargadas de una hoja pasan al folio abierto que se escoge (por su
-    ' idemb) y la hoja muestra el folio nuevo.
+    ' Hoja de Embarques desde el menú, con la hoja 9831 cargada: marcar Mover en sus dos partidas (el
+    ' clic en la casilla) deja Mover unidad cambiar la unidad de la hoja; luego, con sólo la segunda
+    ' marcada, Mover a un folio ya existente pasa esa partida (por su idemb) al folio abierto que se
+    ' escoge, la otra se queda, y la hoja muestra el folio nuevo.
     <Fact>
     Public Sub MoverAFolioPasaLasPartidasAlFolioEscogido()
         AbreEmpresaDemo()
         BorraHojasAMover()
-        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (9831,'Torton 9831','TT-9831',2,1)")
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (9831,'Torton 9831','TT-9831',2,1), (9833,'Rabón 9833','RB-9833',4,1)")
         For Each folio As Integer In {9831, 9832}
             Sql("INSERT INTO doc_embarque (Folio,Fecha,Unidad,Elaboro,Instruccio,Estatus) VALUES (@p0,@p1,9831,'Luis','Andén 3',0)", folio, New Date(2030, 3, 5))
         Next
         For Each lote As String In {"L9831", "L9832"}
             Sql("INSERT INTO mov_embarque (folio,empresa,pedido,encabezado,idclien01,crazonso01,pedidocli,cidprodu01,cnombrep01,lote,op,cantidad,formaemp,piezasemp,observacio,movorigen,statusemb,tipoemb,partida,smaquila,cidalmacen,movfinal,identpar) " &
-                "VALUES (9831,'',9831,'',1,'CLIENTE 9831','OC-9831',1,'PRODUCTO 9831',@p0,'',10,'Caja',5,'',0,0,0,'01',0,1,0,0)", lote)
+                "VALUES (9831,'',9831,'',1,'CLIENTE 9831','OC-9831',1,'PRODUCTO 9831',@p0,'',10.5,'Caja',5,'',0,0,0,'01',0,1,0,0)", lote)
         Next
         Dim avisos As New List(Of String)
         Try
-            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
-                hoja.Show()
-                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
-                hoja.txtFolio.Text = "9831"
-                Llama(hoja, "despliega")
-                Dim combo As ComboBox = CType(Campo(hoja, "cmbFolio"), ComboBox)
-                combo.Items.Add("9832")
-                combo.SelectedIndex = 0
-                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-                Assert.Equal(2, Sql("SELECT lote FROM mov_embarque WHERE folio=9832").Rows.Count)
-                Assert.Equal(0, Sql("SELECT lote FROM mov_embarque WHERE folio=9831").Rows.Count)
-                Assert.Equal("9832", hoja.txtFolio.Text)
-            End Using
+            EnLaOpcion(Of FrmEmb01)("M45001", avisos,
+                Sub(hoja)
+                    ContestaSi(New List(Of String))   ' "¿Deseas salir del módulo sin guardar cambios?" al cerrar
+                    Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                    hoja.txtFolio.Text = "9831"
+                    Llama(hoja, "despliega")
+                    Dim rejilla As DataGridView = CType(Campo(hoja, "dgvEmbarques"), DataGridView)
+                    Dim fila = Function(lote As String) rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("lote").Value).Trim = lote)
+                    ' El clic en la casilla Mover: la casilla cambia en edición y la rejilla avisa el clic en su contenido.
+                    Dim marca = Sub(lote As String)
+                                    Dim celda As DataGridViewCell = fila(lote).Cells("dActivo")
+                                    rejilla.CurrentCell = celda
+                                    rejilla.BeginEdit(False)
+                                    CType(celda, DataGridViewCheckBoxCell).EditingCellFormattedValue = Not CBool(If(celda.Value, False))
+                                    rejilla.NotifyCurrentCellDirty(True)
+                                    GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(rejilla, {New DataGridViewCellEventArgs(celda.ColumnIndex, celda.RowIndex)})
+                                End Sub
+                    marca("L9831") : marca("L9832")
+                    Using EligeEnBusqueda("9833", avisos)
+                        Llama(hoja, "MoverUnidadToolStripMenuItem_Click", hoja, EventArgs.Empty)
+                    End Using
+                    Assert.True(avisos.Count = 0, CType(Campo(hoja, "LblInfo"), Label).Text & String.Join(" | ", avisos))
+                    Assert.Equal(9833, CInt(Sql("SELECT Unidad FROM doc_embarque WHERE Folio=9831").Rows(0)(0)))
+
+                    marca("L9831")   ' se quita: sólo L9832 se mueve
+                    Llama(hoja, "moverFolioExistente_Click", hoja, EventArgs.Empty)
+                    Assert.Equal({"L9832"}, rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("lote").Value).Trim).ToArray())
+                    Dim combo As ComboBox = CType(Campo(hoja, "cmbFolio"), ComboBox)
+                    combo.SelectedIndex = combo.Items.IndexOf("9832")
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                    Assert.Equal("9832", hoja.txtFolio.Text)
+                End Sub)
+            Assert.Equal({"L9832"}, Sql("SELECT lote FROM mov_embarque WHERE folio=9832").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim).ToArray())
+            Assert.Equal({"L9831"}, Sql("SELECT lote FROM mov_embarque WHERE folio=9831").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim).ToArray())
         Finally
             BorraHojasAMover()
         End Try
@@ -627,6 +663,6 @@ Public Class ComprasEmbarquesTests
     Private Shared Sub BorraHojasAMover()
         Sql("DELETE FROM mov_embarque WHERE pedido=9831")
         Sql("DELETE FROM doc_embarque WHERE Folio IN (9831, 9832)")
-        Sql("DELETE FROM cat_unidades WHERE Unidad=9831")
+        Sql("DELETE FROM cat_unidades WHERE Unidad IN (9831, 9833)")
     End Sub
 End Class

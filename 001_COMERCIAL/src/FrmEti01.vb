@@ -239,9 +239,9 @@ Public Class FrmEti01
                             End If
                         Case "col5"
                             If lblAux.Text <> "lblCol5" Then
-                                Dim c1 As Control = tlpBase.GetControlFromPosition(0, 1)
+                                Dim c1 As Control = tlpBase.GetControlFromPosition(0, 2)
                                 tlpBase.Controls.Remove(c1)
-                                If lblAux.Text <> "" Then tlpBase.Controls.Add(lblAux, 0, 1)
+                                If lblAux.Text <> "" Then tlpBase.Controls.Add(lblAux, 0, 2)
                             End If
                         Case "col6"
                             If lblAux.Text <> "lblCol6" Then

@@ -228,30 +228,46 @@ Public Class DestajoTests
     End Sub
 
 
-    ' Guardar la etiqueta del cupón productivo (Id 1) escribe los textos de la rejilla en Col1..Col11.
+    ' Configuración de etiqueta desde el menú: el cupón productivo (Id 1) carga su diseño con el pie
+    ' en la etiqueta, dos datos arrastrados de la lista caen en el encabezado y en el pie, y Guardar
+    ' los deja en Col1 y Col8 con el ancho.
     <Fact>
     Public Sub EtiquetaDelCuponProductivoSeGuarda()
         AbreEmpresaDemo()
-        Dim previa As DataTable = Sql("SELECT * FROM tblEtiqueta WHERE Id = 1")
-        If previa.Rows.Count = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (1, 'Cupón productivo 9840', 110, 51)")
+        Dim previas As DataTable = Sql("SELECT Id, Col1, Col8, Ancho, Alto FROM tblEtiqueta")
+        If previas.Select("Id = 1").Length = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (1, 'Cupón productivo 9840', 110, 51)")
         Dim avisos As New List(Of String)
         Try
-            Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmEti01
-                frm.Show()
-                Llama(frm, "tsmProductivo_Click", frm, EventArgs.Empty)
-                Assert.Equal("1", CType(Campo(frm, "lblTipo"), Label).Text)
-                CType(Campo(frm, "lblCol1"), Label).Text = "Orden de producción"
-                CType(Campo(frm, "lblCol8"), Label).Text = "Piezas"
-                CType(Campo(frm, "nudAncho"), NumericUpDown).Value = 120
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal({"¿Deseas guardar los cambios relizados?"}, avisos)
-            End Using
+            EnLaOpcion(Of FrmEti01)("M70005", avisos,
+                Sub(frm)
+                    Llama(frm, "tsmProductivo_Click", frm, EventArgs.Empty)
+                    Assert.Equal("1", CType(Campo(frm, "lblTipo"), Label).Text)
+                    Dim pie As TableLayoutPanel = CType(Campo(frm, "tlpPie"), TableLayoutPanel)
+                    Assert.Same(pie, CType(Campo(frm, "tlpBase"), TableLayoutPanel).GetControlFromPosition(0, 1))
+                    ' Lo que entrega soltar un dato de la lista sobre la celda (columna, renglón) de la rejilla.
+                    Dim suelta = Sub(rejilla As String, columna As Integer, renglon As Integer, dato As String)
+                                     Dim tlp As TableLayoutPanel = CType(Campo(frm, rejilla), TableLayoutPanel)
+                                     Dim punto As Drawing.Point = tlp.PointToScreen(New Drawing.Point(tlp.GetColumnWidths().Take(columna).Sum() + 3, tlp.GetRowHeights().Take(renglon).Sum() + 3))
+                                     Llama(frm, rejilla & "_DragDrop", tlp, New DragEventArgs(New DataObject(DataFormats.Text, dato), 0, punto.X, punto.Y, DragDropEffects.Copy, DragDropEffects.Copy))
+                                 End Sub
+                    suelta("tlpEncabezado", 0, 0, "Orden de producción")
+                    suelta("tlpPie", 1, 0, "Piezas")
+                    CType(Campo(frm, "nudAncho"), NumericUpDown).Value = 120
+                    Using si As Timer = ContestaSi(avisos)
+                        Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.Equal("Piezas", pie.GetControlFromPosition(1, 0).Text)   ' vuelto a cargar de lo guardado
+                End Sub)
+            Assert.Equal({"¿Deseas guardar los cambios relizados?"}, avisos)
             Dim dt As DataTable = Sql("SELECT Col1, Col8, Ancho FROM tblEtiqueta WHERE Id = 1")
             Assert.Equal("Orden de producción", dt.Rows(0)("Col1").ToString)
             Assert.Equal("Piezas", dt.Rows(0)("Col8").ToString)
             Assert.Equal(120, CInt(dt.Rows(0)("Ancho")))
         Finally
-            If previa.Rows.Count = 0 Then Sql("DELETE FROM tblEtiqueta WHERE Id = 1")
+            If previas.Select("Id = 1").Length = 0 Then Sql("DELETE FROM tblEtiqueta WHERE Id = 1")
+            For Each r As DataRow In previas.Rows
+                Sql("UPDATE tblEtiqueta SET Col1=@p1, Col8=@p2, Ancho=@p3, Alto=@p4 WHERE Id=@p0", r("Id"), r("Col1"), r("Col8"), r("Ancho"), r("Alto"))
+            Next
         End Try
     End Sub
 

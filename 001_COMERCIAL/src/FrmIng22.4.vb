@@ -196,7 +196,7 @@ Partial Public Class FrmIng22
                 dtCuponesFiltro = iClsDevuelveDts.DevuelveDTS(
                 "distinct c.cod_barra as cod_barra, p.clave as cod_proc, rtrim(ltrim(p.nombre)) as nombre_proc, " &
                 "a.idactivid as id_act, a.codactiv as cod_act, rtrim(ltrim(a.nomactiv)) as nombre_act, c.num_bulto as num_bulto, c.num_piezas as num_piezas, c.impreso as impreso, " &
-                "e.Id as id_cupon, e.Abrevia as tipo_cupon, p.id_pross as id_proceso, c.Id_ConImp as id_conimp,c.id idCupon1,Min_CI",
+                "e.Id as id_cupon, e.Abrevia as tipo_cupon, c.Id_proceso as id_proceso, c.Id_ConImp as id_conimp,c.id idCupon1,Min_CI",
                 "tblCupones c inner join tblActividades a on c.id_act = a.idactivid " &
                 "inner join procesos p on c.Id_proceso = p.id_pross " &
                 "left join tblEtiqueta e on c.Tipo_cupon = e.Tipo",
@@ -222,8 +222,7 @@ Partial Public Class FrmIng22
 
                 ' DataTable.Merge without a primary key appends rows, so the grid holds coupon
                 ' types 1, 2 and 3 together. The three queries differ only in the Tipo_cupon
-                ' filter and in taking id_proceso from p.id_pross or c.Id_proceso, which the join
-                ' makes equal.
+                ' filter, so their columns (id_proceso from c.Id_proceso) have the same types.
                 dtCuponesFiltro.Merge(dtCuponesFiltro02)
                 dtCuponesFiltro.Merge(dtCuponesFiltro03)
 
@@ -239,10 +238,10 @@ Partial Public Class FrmIng22
                     ' Trace output only; it does not affect the grid.
                     Console.WriteLine("BULTO: " & row.Cells(A00).Value & " PIEZAS: " & row.Cells(A02).Value & " LINEA: " & contPares)
                     If row.Cells(X0001).Value = NUMERO_CERO Then
-                        If contPares > NUMERO_UNO Then
-                            ' Looks back NUMERO_DOS and NUMERO_TRES rows from the current one, so
-                            ' the outcome for a row depends on the rows just before it in barcode
-                            ' order.
+                        If contPares > NUMERO_DOS Then
+                            ' Looks back NUMERO_DOS and NUMERO_TRES rows from the current one (so
+                            ' from the fourth row on), so the outcome for a row depends on the rows
+                            ' just before it in barcode order.
                             If DgvCupones.Item(A04, (contPares - NUMERO_DOS)).ReadOnly And (DgvCupones.Item(A01, (contPares - NUMERO_TRES)).Value = row.Cells(A02).Value) Then
                                 row.Cells(A20).ReadOnly = VERDADERO
                             Else

@@ -181,7 +181,7 @@ class Sesion : IDisposable
         if (s.EsDdl) _columnas.Clear();
         foreach (var (esquema, filas) in resultados)
         {
-            var cols = Columnas(esquema, filas);
+            var cols = Columnas(esquema, filas, s.Alias);
             Pendiente(r);
             r.Metadatos(cols);
             foreach (var f in filas) r.Fila(cols, f);
@@ -210,7 +210,7 @@ class Sesion : IDisposable
         return v;
     }
 
-    List<ColumnaTds> Columnas(List<Npgsql.Schema.NpgsqlDbColumn> esquema, List<object[]> filas)
+    List<ColumnaTds> Columnas(List<Npgsql.Schema.NpgsqlDbColumn> esquema, List<object[]> filas, HashSet<string> alias)
     {
         var lista = new List<ColumnaTds>();
         for (int i = 0; i < esquema.Count; i++)
@@ -220,7 +220,7 @@ class Sesion : IDisposable
             var c = new ColumnaTds { Nombre = e.ColumnName == "?column?" ? "" : e.ColumnName };
             // an unaliased result column keeps the spelling the table was declared with
             var declarado = nombreTabla?.Split('|');
-            if (declarado != null && e.ColumnName == declarado[0].ToLowerInvariant()) c.Nombre = declarado[0];
+            if (declarado != null && e.ColumnName == declarado[0].ToLowerInvariant() && !alias.Contains(e.ColumnName)) c.Nombre = declarado[0];
             if (declarado?.Length > 1) tipoTabla = declarado[1];
             var tipo = tipoTabla != null && tipoTabla.StartsWith("numeric") ? tipoTabla : e.DataTypeName;
             if (tipoTabla != null && (tipoTabla == "tsql.bit" || tipoTabla.EndsWith("\"bit\""))) c.Tipo = TipoTds.Bit;

@@ -17,6 +17,7 @@ class Sentencia
     public bool Activo;            // SET IDENTITY_INSERT ... ON
     public bool EsDdl;
     public byte Comando = 0xC1;    // TDS curcmd for DONE: C1 select, C3 insert, C4 delete, C5 update
+    public HashSet<string> Alias = new();   // names AS gives in the select list: they keep their spelling
 }
 
 class ErrorTraduccion : Exception
@@ -34,6 +35,7 @@ class Traductor
     readonly List<(int, int)> _ordenes = new();          // ORDER BY ranges
     readonly List<(int, int)> _anidadas = new();         // WITH parts, derived tables and sub-selects
     readonly Dictionary<string, string> _alias = new(StringComparer.OrdinalIgnoreCase);
+    readonly HashSet<string> _dados = new();             // names given with AS
 
     Traductor(string txt) { _txt = txt; }
 
@@ -72,7 +74,7 @@ class Traductor
                 return new Sentencia { Tipo = TipoSentencia.Nada };
         }
         s.Accept(new Recolector(this));
-        var r = new Sentencia { Tipo = TipoSentencia.Sql };
+        var r = new Sentencia { Tipo = TipoSentencia.Sql, Alias = _dados };
         switch (s)
         {
             case CreateTableStatement ct: r.Texto = CreaTabla(ct); r.EsDdl = true; break;
@@ -167,7 +169,10 @@ class Traductor
                     if (nombre != null && _anidadas.Any(a => se.StartOffset >= a.Item1 && se.StartOffset < a.Item2))
                         nombre = nombre.ToLowerInvariant();
                     else if (nombre != null)
+                    {
                         _alias[nombre] = nombre;
+                        if (se.ColumnName != null) _dados.Add(nombre);
+                    }
                     if (nombre != null)
                     {
                         Edita(se, o => Rinde(se.Expression, o) + " AS \"" + nombre.Replace("\"", "\"\"") + "\"");

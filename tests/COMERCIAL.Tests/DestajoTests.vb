@@ -151,8 +151,10 @@ Public Class DestajoTests
             End Sub)
     End Sub
 
-    ' Cupón productivo (FrmIng22): abre con el tipo del primer cupón de tblEtiqueta, F3 lista la orden
-    ' con su seguimiento, la elección llena producto y total, las piezas por bulto dan los bultos, y Guardar con otra contraseña no crea cupones.
+    ' Cupón productivo (FrmIng22) desde el menú: abre con el tipo del primer cupón de tblEtiqueta; F3
+    ' no ofrece la orden liberada (seguimiento 21) y sí la que está en producción (22 en adelante); la
+    ' elección llena producto y total, las piezas por bulto dan los bultos, Guardar con otra contraseña
+    ' no crea cupones y con la del usuario crea uno por bulto y actividad y los lista sin avisos.
     <Fact>
     Public Sub CuponProductivoEligeLaOrdenYPideLaContrasena()
         AbreEmpresaDemo()
@@ -160,37 +162,48 @@ Public Class DestajoTests
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9321, 'P9321', 'PROCESO 9321')")
         Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9321, 'A9321', 'CORTE 9321', 2.5, 15, 1, 9321), (9322, 'A9322', 'COSTURA 9322', 3, 20, 1, 9321)")
         Sql("INSERT INTO tblasignacion (idasig, idactivida, secuencia, costo, idprodu01) VALUES (9321, 9321, 1, 2.5, 2), (9322, 9322, 2, 3, 2)")
-        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (9321, '', 'EN PRODUCCION 9321', '', 9321, 0)")
-        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9321, 9321, 'OP', '')")
+        Dim estados As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND ident IN (21, 22)").Rows.Count = 0
+        If estados Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (21, 'L', 'LIBERADA', '', 10, 0), (22, 'E', 'EN PRODUCCION', '', 10, 0)")
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (9321, 21, 'OP', '', 1)")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) " &
             "VALUES (9321, '0', 'MP001', 2, 1, 25, 25, 9321, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
-        Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9321, 1, 'CUPON PRODUCTIVO 9321', 'CP', 110, 51)")
+        If Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9321, 1, 'CUPON PRODUCTIVO 9321', 'CP', 110, 51)")
         Dim avisos As New List(Of String)
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmIng22
-                frm.Show()
-                Assert.Equal("1", CType(Campo(frm, "lblIdTipoCupon"), Label).Text)
-                Using EligeEnBusqueda("9321A01->OP", avisos)
-                    Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
-                End Using
-                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-                Assert.Equal("9321", CType(Campo(frm, "TxtIdDocto"), TextBox).Text)
-                Assert.Equal("MP001", CType(Campo(frm, "TxtCodigoProducto"), TextBox).Text)
-                Assert.Equal("25", CType(Campo(frm, "TxtTotalProducir"), TextBox).Text)
-                CType(Campo(frm, "TxtPzaxBulto"), TextBox).Text = "10"
-                Llama(frm, "TxtPzaxBulto_KeyUp", frm, New KeyEventArgs(Keys.D0))
-                Assert.Equal("3", CType(Campo(frm, "txtTotalBultos"), TextBox).Text)
-                CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal("Proporcione la contraseña correcta", CType(Campo(frm, "LblInfo"), Label).Text.Trim)
-                Assert.Equal(0, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
-                ' Con la contraseña: un cupón por bulto (10, 10 y 5 piezas) y actividad, desde el folio de cupones de la configuración.
-                CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal(6, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
-            End Using
+            EnLaOpcion(Of FrmIng22)("M70004", avisos,
+                Sub(frm)
+                    Assert.Equal("1", CType(Campo(frm, "lblIdTipoCupon"), Label).Text)
+                    Using EligeEnBusqueda("9321A01->OP", avisos)
+                        Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.StartsWith("búsqueda sin 9321A01->OP", avisos.Single())
+                    avisos.Clear()
+                    Sql("UPDATE seguimiento SET estado = 22 WHERE cfolio = 9321")
+                    Using EligeEnBusqueda("9321A01->OP", avisos)
+                        Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                    Assert.Equal("9321", CType(Campo(frm, "TxtIdDocto"), TextBox).Text)
+                    Assert.Equal("MP001", CType(Campo(frm, "TxtCodigoProducto"), TextBox).Text)
+                    Assert.Equal("25", CType(Campo(frm, "TxtTotalProducir"), TextBox).Text)
+                    CType(Campo(frm, "TxtPzaxBulto"), TextBox).Text = "10"
+                    Llama(frm, "TxtPzaxBulto_KeyUp", frm, New KeyEventArgs(Keys.D0))
+                    Assert.Equal("3", CType(Campo(frm, "txtTotalBultos"), TextBox).Text)
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Assert.Equal("Proporcione la contraseña correcta", CType(Campo(frm, "LblInfo"), Label).Text.Trim)
+                    Assert.Equal(0, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
+                    ' Con la contraseña: un cupón por bulto (10, 10 y 5 piezas) y actividad, desde el folio de cupones de la configuración.
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                    Assert.Equal(6, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
+                    Assert.Equal(6, CType(Campo(frm, "DgvCupones"), DataGridView).Rows.Count)
+                End Sub)
         Finally
             BorraOrdenDeCupones()
+            If estados Then Sql("DELETE FROM tblconceptostk WHERE ctipodoc = 10 AND ident IN (21, 22)")
         End Try
     End Sub
 
@@ -199,7 +212,6 @@ Public Class DestajoTests
         Sql("DELETE FROM tblBitacora_Cupones WHERE id_doc = 9321")
         Sql("DELETE FROM planea_produccion WHERE ident = 9321")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9321")
-        Sql("DELETE FROM tblconceptostk WHERE ident = 9321")
         Sql("DELETE FROM tblasignacion WHERE idasig IN (9321, 9322)")
         Sql("DELETE FROM tblactividades WHERE idactivid IN (9321, 9322)")
         Sql("DELETE FROM procesos WHERE id_pross = 9321")

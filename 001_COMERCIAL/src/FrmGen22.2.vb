@@ -116,12 +116,12 @@ Partial Public Class FrmGen22
                                 consonantG.DrawImage(bm, 0, 4)
                                 picCodigo.Image = Img
 
-                                ' Column 0 is the product code. C.I. coupons pass 1 and the
-                                ' activity code in place of pieces and bundle.
+                                ' Column 0 is the product code. A coupon passes its pieces and the
+                                ' activity's minutes per piece; C.I. coupons pass 1 and the activity code.
                                 If dtPro.Rows(0).Item(0).ToString().Trim() = "C.I." Then
                                     calculaValor(1, dtPro.Rows(0).Item("codactiv"), CInt(dtPro.Rows(0).Item("orden")), dtPro.Rows(0).Item("Ord_prod").ToString().Trim())
                                 Else
-                                    calculaValor(dtPro.Rows(0).Item("Num_piezas"), dtPro.Rows(0).Item("Num_bulto"), CInt(dtPro.Rows(0).Item("orden")), dtPro.Rows(0).Item("Ord_prod").ToString().Trim())
+                                    calculaValor(dtPro.Rows(0).Item("Num_piezas"), dtPro.Rows(0).Item("minactiv"), CInt(dtPro.Rows(0).Item("orden")), dtPro.Rows(0).Item("Ord_prod").ToString().Trim())
                                 End If
 
                                 Dim min_ci As Double = dtPro.Rows(0).Item("min_ci")

@@ -120,35 +120,73 @@ Public Class DestajoTests
         End Try
     End Sub
 
-    ' Grabar lee cada cupón escaneado como lo agrega la captura (fecha de movimiento en la columna 11,
-    ' de trabajo en la 12, estatus "0" en la 8) y graba los dos en tblcapturaoper.
+    ' Asignación de cupones desde el menú: con el operario escogido, cada código de barras tecleado
+    ' (Enter) agrega su cupón, los minutos suman piezas por minutos de la actividad, un código que no
+    ' existe no se agrega, y Grabar deja los dos cupones en tblcapturaoper a nombre del operario.
     <Fact>
     Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
         AbreEmpresaDemo()
-        EnCulturaMx(
-            Sub()
-                Dim avisos As New List(Of String)
-                Using t As Timer = CierraAvisos(avisos), frm As FrmGen22 = AbreAsignacion()
-                    Dim folio As String = CType(Campo(frm, "txtFolio"), TextBox).Text
-                    Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
-                    asignacion.Rows.Clear()
-                    For Each cupon As Integer In {9221, 9222}
-                        asignacion.Rows.Add(cupon, "CB" & cupon, "PT001", "COSTURA", 10, 1, "08:15:00 a. m.", "A9", "0", "C", 12, "14/12/2026", "15/12/2026", 2.5, 15, 9220)
-                    Next
-                    Try
-                        Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
-                        Assert.Empty(avisos)
-                        Dim dt As DataTable = Sql("SELECT cupones, fecha, fechatra, cost_act, minu_act FROM tblcapturaoper WHERE folio=@p0 ORDER BY cupones", CInt(folio))
-                        Assert.Equal(2, dt.Rows.Count)
-                        Assert.Equal(New Date(2026, 12, 14), CDate(dt.Rows(1)("fecha")).Date)
-                        Assert.Equal(New Date(2026, 12, 15), CDate(dt.Rows(1)("fechatra")).Date)
-                        Assert.Equal(15.0, CDbl(dt.Rows(0)("minu_act")))
-                        Assert.Equal("1", asignacion.Item(8, 1).Value)
-                    Finally
-                        Sql("DELETE FROM tblcapturaoper WHERE folio=@p0", CInt(folio))
-                    End Try
-                End Using
-            End Sub)
+        BorraCuponesEscaneados()
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9241, 'P9241', 'PROCESO 9241')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9241, 'A9241', 'CORTE 9241', 2.5, 12, 1, 9241)")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9241, 'OP9241', 'OPERARIO 9241', 9241)")
+        Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) VALUES (9241, '0', 'MP001', 2, 1, 20, 20, 9241, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
+        Sql("INSERT INTO transacciodocto (folio, concep, serie, muestra) VALUES (9241, 'OP', '', 0)")
+        Sql("INSERT INTO tblCupones (Id, Id_docto, Id_prod, Id_act, Num_bulto, Num_piezas, Total_bult, Total_prod, Cod_barra, Fecha_crea, Id_user, Impreso, Estatus, Tipo_cupon, Id_ConImp, Min_CI, Id_proceso) " &
+            "VALUES (9241, 9241, 2, 9241, 1, 10, 2, 15.5, '924101', @p0, 1, 0, 1, 1, 0, 0, 9241), (9242, 9241, 2, 9241, 2, 5.5, 2, 15.5, '924102', @p0, 1, 0, 1, 1, 0, 0, 9241)", Today)
+        Dim etiqueta As Boolean = Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0
+        If etiqueta Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9241, 1, 'CUPON PRODUCTIVO 9241', 'CP', 110, 51)")
+        Dim dia As String = {"DOMINGO", "LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO"}(CInt(Now.DayOfWeek))
+        Dim agregados As New List(Of Integer)
+        For Each tipo As Integer In {661, 663}
+            If Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=@p0 AND descrip=@p1", tipo, dia).Rows.Count = 0 Then
+                Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (9241,@p0,@p1,0,@p2)", If(tipo = 661, 60, 480), dia, tipo)
+                agregados.Add(tipo)
+            End If
+        Next
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(
+                Sub()
+                    EnLaOpcion(Of FrmGen22)("M70002", avisos,
+                        Sub(frm)
+                            Using EligeEnBusqueda("OP9241", avisos)
+                                Llama(frm, "btnProducto_Click", frm, EventArgs.Empty)
+                            End Using
+                            Dim codigo As TextBox = CType(Campo(frm, "txtCodPrin"), TextBox)
+                            For Each cupon As String In {"924101", "924102", "924199"}
+                                codigo.Text = cupon
+                                Llama(frm, "txtCodPrin_KeyPress", codigo, New KeyPressEventArgs(ChrW(13)))
+                            Next
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                            Assert.Equal("El código que intenta introducir no existe!!!", CType(Campo(frm, "LblInfo"), Label).Text)
+                            Assert.Equal(2, CType(Campo(frm, "dgvAsignacion"), DataGridView).Rows.Count)
+                            Assert.Equal(186.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' (10 + 5.5) x 12
+                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                        End Sub)
+                End Sub)
+            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act FROM tblcapturaoper WHERE cupones IN (9241, 9242) ORDER BY cupones")
+            Assert.Equal({9241, 9242}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
+            Assert.Equal(9241, CInt(dt.Rows(0)("idoperador")))
+            Assert.Equal(2.5, CDbl(dt.Rows(1)("cost_act")))
+        Finally
+            BorraCuponesEscaneados()
+            If etiqueta Then Sql("DELETE FROM tblEtiqueta WHERE Id = 9241")
+            For Each tipo As Integer In agregados
+                Sql("DELETE FROM tblconfiguraciontk WHERE ident=9241 AND ctipodoc=@p0", tipo)
+            Next
+        End Try
+    End Sub
+
+    Private Shared Sub BorraCuponesEscaneados()
+        Sql("DELETE FROM tblcapturaoper WHERE cupones IN (9241, 9242)")
+        Sql("DELETE FROM tblCupones WHERE Id IN (9241, 9242)")
+        Sql("DELETE FROM transacciodocto WHERE folio = 9241 AND concep = 'OP'")
+        Sql("DELETE FROM planea_produccion WHERE ident = 9241")
+        Sql("DELETE FROM tbloperarios WHERE idoperario = 9241")
+        Sql("DELETE FROM tblactividades WHERE idactivid = 9241")
+        Sql("DELETE FROM procesos WHERE id_pross = 9241")
     End Sub
 
     ' Cupón productivo (FrmIng22) desde el menú: abre con el tipo del primer cupón de tblEtiqueta; F3
@@ -248,6 +286,7 @@ Public Class DestajoTests
         AbreEmpresaDemo()
         Dim previas As DataTable = Sql("SELECT Id, Col1, Col8, Ancho, Alto FROM tblEtiqueta")
         If previas.Select("Id = 1").Length = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (1, 'Cupón productivo 9840', 110, 51)")
+        Sql("UPDATE tblEtiqueta SET Col1 = NULL, Col8 = NULL WHERE Id = 1")   ' las dos celdas, vacías
         Dim avisos As New List(Of String)
         Try
             EnLaOpcion(Of FrmEti01)("M70005", avisos,

@@ -431,12 +431,14 @@ Public Class ComprasEmbarquesTests
 
                 Llama(frm, "tstExcel_Click", frm, EventArgs.Empty)
                 Assert.Empty(avisos)
-                Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f))
-                Using xl As New ClosedXML.Excel.XLWorkbook(libro)
-                    Dim celdas = xl.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
-                    Assert.Contains("Proyección de compra", celdas)
-                    Assert.Contains("MP001", celdas)
-                End Using
+                ' El libro nuevo de la carpeta temporal que trae la proyección (otras pruebas también dejan libros ahí).
+                Dim celdasDe = Function(f As String)
+                                   Using xl As New ClosedXML.Excel.XLWorkbook(f)
+                                       Return xl.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+                                   End Using
+                               End Function
+                Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)).Single(Function(f) celdasDe(f).Contains("Proyección de compra"))
+                Assert.Contains("MP001", celdasDe(libro))
                 IO.File.Delete(libro)
 
                 ' Crear Orden: la materia prima escogida pasa a la órden de compra con su proveedor.

@@ -87,15 +87,16 @@ Public Class DestajoTests
     Public Sub AsignacionDeCuponesAbreConElFolioSiguiente()
         AbreEmpresaDemo()
         Dim ultimo As String = New CLSdevuelveDts().DevuelveValor("max(folio) folio", "tblcapturaoper", "", "S").Trim
-        Dim frm As FrmGen22 = AbreAsignacion()
-        Dim esperado As Integer = If(ultimo = "NULL" OrElse ultimo = "", 1, CInt(ultimo) + 1)
-        Assert.Equal(esperado.ToString, CType(Campo(frm, "txtFolio"), TextBox).Text)
-        Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
-        Assert.Equal(20, asignacion.Columns.Count)
-        Assert.Equal(12, asignacion.Columns("cFechaLab").Index)
-        Assert.Equal(11, CType(Campo(frm, "lblDst1"), List(Of Label)).Count)
-        Dim jornada As Double = CDbl(CType(Campo(frm, "txtMinJornadas"), TextBox).Text) - CDbl(CType(Campo(frm, "txtMinComida"), TextBox).Text)
-        Assert.Equal(jornada, CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text))
+        Using frm As FrmGen22 = AbreAsignacion()   ' cerrada al final: la opción del menú abre otra
+            Dim esperado As Integer = If(ultimo = "NULL" OrElse ultimo = "", 1, CInt(ultimo) + 1)
+            Assert.Equal(esperado.ToString, CType(Campo(frm, "txtFolio"), TextBox).Text)
+            Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
+            Assert.Equal(20, asignacion.Columns.Count)
+            Assert.Equal(12, asignacion.Columns("cFechaLab").Index)
+            Assert.Equal(11, CType(Campo(frm, "lblDst1"), List(Of Label)).Count)
+            Dim jornada As Double = CDbl(CType(Campo(frm, "txtMinJornadas"), TextBox).Text) - CDbl(CType(Campo(frm, "txtMinComida"), TextBox).Text)
+            Assert.Equal(jornada, CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text))
+        End Using
     End Sub
 
     ' El F3 del operario (btnProducto) llena el operario, no el capturista.
@@ -261,20 +262,21 @@ Public Class DestajoTests
     <Fact>
     Public Sub ClicEnLaEtiquetaDaColumnaYRenglonDeLaCelda()
         AbreEmpresaDemo()
-        Dim frm As New FrmEti01
-        frm.Show()
-        Dim tlp As TableLayoutPanel = CType(Campo(frm, "tlpPie"), TableLayoutPanel)
-        Dim anchos() As Integer = tlp.GetColumnWidths()
-        Dim altos() As Integer = tlp.GetRowHeights()
-        Dim dato As New Label With {.Text = "Producto"}
-        tlp.Controls.Add(dato, 1, 0)
-        Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, anchos(0) + 2, 2, 0))
-        Assert.Equal("1,0", CType(Campo(frm, "lblCoordenada"), Label).Text)
-        Assert.Equal("tlpPie", CType(Campo(frm, "lblControl"), Label).Text)
-        Assert.Equal("Producto", CType(Campo(frm, "lblSelect"), Label).Text)
-        Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, 2, altos(0) + 2, 0))
-        Assert.Equal("0,1", CType(Campo(frm, "lblCoordenada"), Label).Text)
-        Assert.Equal("", CType(Campo(frm, "lblSelect"), Label).Text)
+        Using frm As New FrmEti01   ' cerrada al final: la opción del menú abre otra
+            frm.Show()
+            Dim tlp As TableLayoutPanel = CType(Campo(frm, "tlpPie"), TableLayoutPanel)
+            Dim anchos() As Integer = tlp.GetColumnWidths()
+            Dim altos() As Integer = tlp.GetRowHeights()
+            Dim dato As New Label With {.Text = "Producto"}
+            tlp.Controls.Add(dato, 1, 0)
+            Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, anchos(0) + 2, 2, 0))
+            Assert.Equal("1,0", CType(Campo(frm, "lblCoordenada"), Label).Text)
+            Assert.Equal("tlpPie", CType(Campo(frm, "lblControl"), Label).Text)
+            Assert.Equal("Producto", CType(Campo(frm, "lblSelect"), Label).Text)
+            Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, 2, altos(0) + 2, 0))
+            Assert.Equal("0,1", CType(Campo(frm, "lblCoordenada"), Label).Text)
+            Assert.Equal("", CType(Campo(frm, "lblSelect"), Label).Text)
+        End Using
     End Sub
 
 

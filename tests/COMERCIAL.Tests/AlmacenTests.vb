@@ -59,32 +59,41 @@ Public Class AlmacenTests
             Assert.Equal("Salida", OdbConnection.tipoMovimiento)
         End Using
     End Sub
-    ' FrmAmp05 Guardar: los sustitutos capturados para el producto quedan en sustitucionmulti y el
-    ' grid se vuelve a llenar con su idmulti.
+    ' Trabajo: FrmAmp05 Sustitutos múltiples, desde el menú. F3 elige el producto PT001; cada código que
+    ' se escribe en la celda llena su renglón al terminar la edición y abre otro, uno repetido se rechaza
+    ' con su aviso, y Guardar deja los sustitutos en sustitucionmulti y vuelve a llenar el grid con su idmulti.
     <Fact>
     Public Sub SustitutosMultiplesSeGuardanEnSustitucionmulti()
         AbreEmpresaDemo()
         Sql("DELETE FROM sustitucionmulti WHERE idprodp = @p0", 1)
-        Using frm As New COMERCIAL.FrmAmp05
-            frm.Show()
-            ' F3 elige el producto y deja el primer renglón para capturar.
-            Dim avisos As New List(Of String)
-            Using EligeEnBusqueda("PT001", avisos)
-                Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
-            End Using
-            Assert.True(frm.DgvPedidos.RowCount = 1, String.Join(" | ", avisos))
-            frm.DgvPedidos.Rows.Clear()
-            frm.DgvPedidos.Rows.Add("MP001", "MATERIA PRIMA UNO", "2", "")
-            frm.DgvPedidos.Rows.Add("MP002", "MATERIA PRIMA DOS", "3", "")
-            frm.DgvPedidos.Rows.Add()
-            Llama(frm, "tsbGuardar_Click", Nothing, EventArgs.Empty)
-            Assert.Equal("La transacción se realizo de forma correcta", frm.LblInfo.Text)
-            Dim dt = Sql("SELECT idprodh, idmulti FROM sustitucionmulti WHERE idprodp = @p0 ORDER BY idprodh", 1)
-            Assert.Equal({2D, 3D}, dt.Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray)
-            Assert.Equal(3, frm.DgvPedidos.Rows.Count)
-            Assert.Equal(dt.Rows(0)(1).ToString, frm.DgvPedidos.Item(3, 0).Value)
-            frm.txtCodigoP.Text = ""
-        End Using
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of COMERCIAL.FrmAmp05)("M40007", avisos, Sub(frm)
+                Using EligeEnBusqueda("PT001", avisos)
+                    Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(frm.DgvPedidos.RowCount = 1, String.Join(" | ", avisos))
+                For Each codigo In {"MP001", "MP001", "MP002"}
+                    Dim renglon As Integer = frm.DgvPedidos.RowCount - 1
+                    frm.DgvPedidos.CurrentCell = frm.DgvPedidos.Item(0, renglon)
+                    Llama(frm, "DgvPedidos_CellClick", frm.DgvPedidos, New DataGridViewCellEventArgs(0, renglon))
+                    frm.DgvPedidos.Item(0, renglon).Value = codigo
+                    Llama(frm, "DgvPedidos_CellEndEdit", frm.DgvPedidos, New DataGridViewCellEventArgs(0, renglon))
+                    If renglon = 1 AndAlso codigo = "MP001" Then Assert.Equal("El código ya está dentro de la colección!!!", frm.LblInfo.Text)
+                Next
+                Assert.Equal({"MP001|MATERIA PRIMA UNO", "MP002|MATERIA PRIMA DOS", "|"}, frm.DgvPedidos.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "|" & r.Cells(1).Value).ToArray)
+                Llama(frm, "tsbGuardar_Click", Nothing, EventArgs.Empty)
+                Assert.Equal("La transacción se realizo de forma correcta", frm.LblInfo.Text)
+                Dim dt = Sql("SELECT idprodh, idmulti FROM sustitucionmulti WHERE idprodp = @p0 ORDER BY idprodh", 1)
+                Assert.Equal({2D, 3D}, dt.Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray)
+                Assert.Equal(3, frm.DgvPedidos.Rows.Count)
+                Assert.Equal(dt.Rows(0)(1).ToString, frm.DgvPedidos.Item(3, 0).Value)
+                frm.txtCodigoP.Text = ""
+            End Sub)
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM sustitucionmulti WHERE idprodp = @p0", 1)
+        End Try
     End Sub
     ' Trabajo: FrmAmp04 Autorizar excedentes. La orden 9401 (liberada, seguimiento 21) se elige con
     ' F3, luego su producto; se autoriza la primera materia prima y Guardar deja bautor en
@@ -166,44 +175,52 @@ Public Class AlmacenTests
         End Try
     End Sub
 
-    ' Trabajo: FrmAmp03 Sustituir. La mezcla MZ9405 de la orden tiene por sustituta MP002 (cat_sustitutos,
-    ' factor 1) con su estructura óptima de dos materias primas: al sustituir, la mezcla vieja y su hijo
-    ' salen de planea_produccion y entran la mezcla nueva (cantidad 5 + merma 5 %) y sus hijos.
+    ' Trabajo: FrmAmp03 Sustituir, desde el menú. La mezcla MZ9405 (unidad 1) de la orden tiene por
+    ' sustitutas MZ9406 y MZ9407 (cat_sustitutos, factor 1), cada una con su estructura óptima en kilos
+    ' (unidad 2): al sustituir, la mezcla vieja y su hijo salen de planea_produccion y entran la mezcla
+    ' nueva (cantidad 5 + merma 5 %, sección 4 y la unidad de su estructura) y sus hijos; la orden la
+    ' muestra como su mezcla y se puede volver a sustituir.
     <Fact>
     Public Sub SustitucionDeMezclasCambiaLaMezclaDeLaOrden()
         AbreEmpresaDemo()
         Dim avisos As New List(Of String)
+        Dim plan = Function() Sql("SELECT padre, codigo, idprodu01, seccion, unidad, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY ident").Rows.Cast(Of DataRow).
+                       Select(Function(f) String.Join(" ", f.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), CStr(v).Trim)))).ToArray
+        Dim sustituye = Sub(frm As COMERCIAL.FrmAmp03, codigo As String)
+                            Dim sustituta = frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("codigoMzS").Value).Trim = codigo)
+                            frm.dgvMezclasS.CurrentCell = sustituta.Cells("codigoMzS")
+                            sustituta.Selected = True
+                            frm.tstSustituir.PerformClick()
+                            Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso frm.tstSustituir.Enabled)
+                            Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
+                            Assert.Equal(codigo, CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
+                        End Sub
         Try
             BorraOrdenMezcla()
             For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9405", 9405, 4}, New Object() {"MZ9405", "MP002", 3, 3}}
-                Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
-                    "VALUES (9405, 'OP01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026-12-01', '2026-12-02')", renglon(0), renglon(1), renglon(2), renglon(3))
+                Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
+                    "VALUES (9405, 'OP01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, '1', 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026/12/01', '2026/12/02')", renglon(0), renglon(1), renglon(2), renglon(3))
             Next
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9405, 21, 'OP', '')")
             ' La mezcla con su fecha (CFECCOSEX1), que el anfitrión siempre llena.
-            Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CFECCOSEX1) VALUES (9405, 'MZ9405', 'MEZCLA UNO', '20261231')")
+            Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CFECCOSEX1) VALUES (9405, 'MZ9405', 'MEZCLA UNO', '20261231'), (9406, 'MZ9406', 'MEZCLA DOS', '20261231'), (9407, 'MZ9407', 'MEZCLA TRES', '20261231')")
             Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('SMZ', 'SUSTITUCION DE MEZCLA', 0.05)")
-            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 9405, 3, 1)")
-            For Each renglon In {New Object() {"0", "MZ-MP002", 3, 1, 1}, New Object() {"MZ-MP002", "MP001", 2, 3, 0.6}, New Object() {"MZ-MP002", "MP002", 3, 3, 0.4}}
+            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 9405, 9406, 1), (1, 9405, 9407, 1)")
+            For Each renglon In {New Object() {"0", "MZ-9406", 9406, 1, 1}, New Object() {"MZ-9406", "MP001", 2, 3, 0.6}, New Object() {"MZ-9406", "MP002", 3, 3, 0.4},
+                                 New Object() {"0", "MZ-9407", 9407, 1, 1}, New Object() {"MZ-9407", "MP001", 2, 3, 0.8}, New Object() {"MZ-9407", "MP002", 3, 3, 0.2}}
                 Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) " &
-                    "VALUES (@p0, @p1, @p1, @p2, 0, @p1, 0, 0, @p3, '1', @p4, 'SMZ', 1, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
+                    "VALUES (@p0, @p1, @p1, @p2, 0, @p1, 0, 0, @p3, '2', @p4, 'SMZ', 1, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
             Next
-            Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
-                frm.Show()
+            EnLaOpcion(Of COMERCIAL.FrmAmp03)("M40006", avisos, Sub(frm)
                 Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
                 frm.txtCProduccion.Text = "9405OP01-000000001->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
-                Dim sustituta = frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("codigoMzS").Value).Trim = "MP002")
-                frm.dgvMezclasS.CurrentCell = sustituta.Cells("codigoMzS")
-                sustituta.Selected = True
-                frm.tstSustituir.PerformClick()
-                Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso frm.tstSustituir.Enabled)
-                Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
-            End Using
+                sustituye(frm, "MZ9406")
+                Assert.Equal({"0 PT001 1 1 1 5", "PT001 MZ-9406 9406 4 2 5.25", "MZ-9406 MP001 2 3 2 3.15", "MZ-9406 MP002 3 3 2 2.1"}, plan())
+                sustituye(frm, "MZ9407")
+            End Sub)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Dim dt = Sql("SELECT padre, codigo, idprodu01, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY ident")
-            Assert.Equal({"0 PT001 1 5", "PT001 MZ-MP002 3 5.25", "MZ-MP002 MP001 2 3.15", "MZ-MP002 MP002 3 2.1"},
-                         dt.Rows.Cast(Of DataRow).Select(Function(f) CStr(f(0)).Trim & " " & CStr(f(1)).Trim & " " & CDec(f(2)) & " " & CDec(f(3)).ToString("0.##", Globalization.CultureInfo.InvariantCulture)).ToArray)
+            Assert.Equal({"0 PT001 1 1 1 5", "PT001 MZ-9407 9407 4 2 5.25", "MZ-9407 MP001 2 3 2 4.2", "MZ-9407 MP002 3 3 2 1.05"}, plan())
         Finally
             BorraOrdenMezcla()
         End Try
@@ -212,59 +229,67 @@ Public Class AlmacenTests
     Private Shared Sub BorraOrdenMezcla()
         Sql("DELETE FROM planea_produccion WHERE orden = 9405")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9405")
-        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9405")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9405, 9406, 9407)")
         Sql("DELETE FROM procesos WHERE clave = 'SMZ'")
         Sql("DELETE FROM cat_sustitutos WHERE cidprodu02 = 9405")
-        Sql("DELETE FROM estruc_producto WHERE codigo = 'MZ-MP002' OR padre = 'MZ-MP002'")
+        Sql("DELETE FROM estruc_producto WHERE codigo IN ('MZ-9406', 'MZ-9407') OR padre IN ('MZ-9406', 'MZ-9407')")
     End Sub
 
-    ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y una materia prima que
-    ' tiene sustituto en cat_sustitutos; su clave lleva el tipo de documento de la orden (OP).
+    ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y dos materias primas: MP001
+    ' tiene por sustitutos MP002 y MP9402, MP002 tiene a MP001 (cat_sustitutos); su clave lleva el tipo
+    ' de documento de la orden (OP).
     Private Shared Sub SiembraOrdenSustitucion(orden As Integer)
         BorraOrdenSustitucion(orden)
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
-        For Each renglon In {New Object() {"0", "PT001", 1, 1, "PRODUCTO TERMINADO UNO"}, New Object() {"PT001", "MP001", 2, 3, "MATERIA PRIMA UNO"}}
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, "PRODUCTO TERMINADO UNO"}, New Object() {"PT001", "MP001", 2, 3, "MATERIA PRIMA UNO"}, New Object() {"PT001", "MP002", 3, 3, "MATERIA PRIMA DOS"}}
             Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cnombrep01, cantidad, reservado, salida_act, bcierrecos) " &
                 "VALUES (@p0, 'OP01-000000001', 'OP', '', @p1, @p2, @p3, @p3, @p4, 1, @p5, 5, 0, 0, 0)", orden, renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
         Next
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden)
-        Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 2, 3, 1)")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9402, 'MP9402', 'MATERIA PRIMA SUSTITUTA')")
+        Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 2, 3, 1), (1, 2, 9402, 1), (1, 3, 2, 1)")
     End Sub
 
     Private Shared Sub BorraOrdenSustitucion(orden As Integer)
         Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='OP'", orden)
-        Sql("DELETE FROM cat_sustitutos WHERE cidprodu01=1 AND cidprodu02=2 AND cidprodu03=3")
+        Sql("DELETE FROM cat_sustitutos WHERE cidprodu01=1 AND cidprodu02 IN (2, 3) AND cidprodu03 IN (2, 3, 9402)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9402")
     End Sub
 
-    ' Trabajo: FrmAmp02 Sustituir. La orden se carga por su clave, la materia prima de la orden
-    ' muestra su sustituto y al sustituir planea_produccion queda con el producto nuevo.
+    ' Trabajo: FrmAmp02 Sustituir, desde el menú. La orden se carga por su clave; cada materia prima que
+    ' se elige lista sus sustitutos; al sustituir MP001 por MP9402 planea_produccion queda con el producto
+    ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos.
     <Fact>
     Public Sub SustitucionDeMateriaPrimaCambiaElProductoDeLaOrden()
         AbreEmpresaDemo()
         SiembraOrdenSustitucion(9402)
         Dim avisos As New List(Of String)
-        Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp02
-            frm.Show()
-            frm.txtCProduccion.Text = "9402OP01-000000001->OP"
-            Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
-            Assert.Empty(avisos)
-            Assert.Equal("MP001", frm.dgvMP.Rows(0).Cells("codigoMP").Value)
-            Dim sustituto As DataGridViewRow = frm.dgvMPS.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("codigoMPS").Value) = "MP002")
-            frm.dgvMPS.CurrentCell = sustituto.Cells("codigoMPS")
-            frm.tstSustituir.PerformClick()
-            Dim limite As Date = Now.AddSeconds(20)
-            While (frm.BackgroundWorker2.IsBusy OrElse frm.lblMensajes.Text.StartsWith("Espere")) AndAlso Now < limite
-                Application.DoEvents()
-            End While
-            Assert.Empty(avisos)
-            ' RunWorkerCompleted vuelve a cargar la materia prima de la orden.
-            Assert.Equal("MP002", frm.dgvMP.Rows(0).Cells("codigoMP").Value)
-        End Using
-        Dim dt = Sql("SELECT idprodu01, cnombrep01 FROM planea_produccion WHERE orden=@p0 AND seccion=3", 9402)
-        Assert.Equal(3D, CDec(dt.Rows(0)(0)))
-        Assert.Equal("MATERIA PRIMA DOS", dt.Rows(0)(1).ToString.Trim)
-        BorraOrdenSustitucion(9402)
+        Dim elige = Sub(grid As DataGridView, columna As String, codigo As String) grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value).Trim = codigo).Cells(columna)
+        Dim codigos = Function(grid As DataGridView, columna As String) String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value).Trim).OrderBy(Function(c) c))
+        Try
+            EnLaOpcion(Of COMERCIAL.FrmAmp02)("M40004", avisos, Sub(frm)
+                frm.txtCProduccion.Text = "9402OP01-000000001->OP"
+                Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                elige(frm.dgvMP, "codigoMP", "MP002")
+                Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
+                elige(frm.dgvMP, "codigoMP", "MP001")
+                Assert.Equal("MP001,MP002,MP9402", codigos(frm.dgvMPS, "codigoMPS"))
+                elige(frm.dgvMPS, "codigoMPS", "MP9402")
+                frm.tstSustituir.PerformClick()
+                Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso Not frm.lblMensajes.Text.StartsWith("Espere"))
+                Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
+                ' RunWorkerCompleted vuelve a cargar la materia prima de la orden.
+                Assert.Equal("MP002,MP9402", codigos(frm.dgvMP, "codigoMP"))
+                elige(frm.dgvMP, "codigoMP", "MP002")
+                Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
+                Assert.Empty(avisos)
+            End Sub)
+            Dim dt = Sql("SELECT codigo, idprodu01, cnombrep01 FROM planea_produccion WHERE orden=@p0 AND seccion=3 ORDER BY codigo", 9402)
+            Assert.Equal({"MP001|9402|MATERIA PRIMA SUSTITUTA", "MP002|3|MATERIA PRIMA DOS"}, dt.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+        Finally
+            BorraOrdenSustitucion(9402)
+        End Try
     End Sub
 
     ' Orden 9440 (folio vacío, "9440->OP"): producto terminado PT001 (5, proceso P94) y su materia
@@ -316,19 +341,22 @@ Public Class AlmacenTests
                     End Using
                     Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
                     Assert.Equal(1, frm.dgvComponente.RowCount)
-                    ' Checar Exist.: la materia prima de la orden con lo requerido (10).
+                    ' Checar Exist.: la materia prima de la orden (código y nombre) con lo requerido (10); el
+                    ' componente conserva su nombre.
                     Llama(frm, "tsbagregar_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvExistencias.RowCount = 2, String.Join(" | ", avisos))
-                    Assert.Equal("MP001|10", frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
+                    Assert.Equal("MP001|MATERIA PRIMA UNO|10", frm.dgvExistencias.Item(0, 1).Value & "|" & frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
+                    Assert.Equal("PRODUCTO TERMINADO UNO", frm.dgvComponente.Item(0, 0).Value)
                     Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
                     espera()
                 End Using
-                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES, M.CTEXTOEXTRA1 FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY D.CIDCONCEPTODOCUMENTO DESC", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
                 ' El recorte de memoria tras asentar (kernel32, malloc_trim en Mono) no deja aviso de error.
                 Assert.DoesNotContain(avisos, Function(a) a.Contains("SetProcessWorkingSetSize"))
-                Assert.Equal({"2|MP001|1|10", "1|PT001|2|5"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                ' Cada movimiento lleva la orden (CTEXTOEXTRA1), con la que Modificación seguimiento y las devoluciones lo encuentran.
+                Assert.Equal({"2|MP001|1|10|9440->OP", "1|PT001|2|5|9440->OP"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
                 ' actualizaPlaneacion lleva la salida a la materia prima; la entrega, al producto terminado.
                 Dim plan = Sql("SELECT codigo, CAST(salida_act AS int), CAST(ent_prod AS int) FROM planea_produccion WHERE orden=9440 ORDER BY seccion")
                 Assert.Equal({"PT001|0|5", "MP001|10|10"}, plan.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
@@ -353,7 +381,8 @@ Public Class AlmacenTests
     End Function
 
     ' FrmAlm06 Distribuir › Libre: las órdenes 9470 y 9473 (10 de MP001 cada una) se pasan a la lista,
-    ' Filtrar trae su materia prima y Aceptar reparte los 6 capturados según la explosión (3 y 3).
+    ' Filtrar trae su materia prima; Aceptar sin cantidades lo avisa, y con 6 capturados los reparte
+    ' según la explosión (3 y 3).
     <Fact>
     Public Sub DistribucionLibreReparteLaCantidadEntreLasOrdenes()
         AbreEmpresaDemo()
@@ -373,6 +402,10 @@ Public Class AlmacenTests
                         Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
                     Next
                     Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Espera(Function() avisos.Count > 0)
+                    Assert.Equal({"No se ha introducido cantidades para su distribución"}, avisos.ToArray)
+                    avisos.Clear()
                     Dim mp As DataGridViewRow = frm.dgvMateriaPrima.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001")
                     mp.Cells(4).Value = "6"
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
@@ -386,9 +419,9 @@ Public Class AlmacenTests
         End Try
     End Sub
 
-    ' Trabajo: FrmAlm06 Guardar. El renglón de distribución que deja Aceptar (orden, materia prima,
-    ' explosión, distribución, almacén, ident, idprodu01) asienta la distribución en el SDK como
-    ' salida del concepto 2.
+    ' Trabajo: FrmAlm06 Guardar, desde el menú. El concepto se elige con "..." entre los de salida que
+    ' la lista del usuario 9470 permite (3); el renglón de distribución que deja Aceptar (orden, materia
+    ' prima, explosión, distribución, almacén, ident, idprodu01) asienta la distribución en el SDK.
     <Fact>
     Public Sub DistribucionDeSalidasAsientaLaSalidaDeLaOrden()
         AbreEmpresaDemo()
@@ -399,20 +432,25 @@ Public Class AlmacenTests
         Sql("INSERT INTO tblreservado (idplanea, lote, cantidad, acumulado) VALUES (@p0, 'LT-9470', 10, 0)", ident)
         Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9470"
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9470, '3,', 1000)")
         Dim avisos As New List(Of String)
         Try
             EnCulturaMx(Sub()
-                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
-                    frm.Show()
-                    frm.txtCodConcep.Text = "2"
+                EnLaOpcion(Of COMERCIAL.FrmAlm06)("M40009", avisos, Sub(frm)
+                    Using EligeEnBusqueda("3", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.txtCodConcep.Text = "3", frm.txtCodConcep.Text & ": " & String.Join(" | ", avisos))
                     frm.dgvDistribucion.Rows.Add("9470->OP", "MP001", "MATERIA PRIMA UNO", "12", "10", "1", ident.ToString, "2")
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
-                End Using
+                End Sub)
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY M.CIDMOVIMIENTO", ultimo)
                 Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
-                Assert.Equal("2|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                Assert.Equal("3|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
                 ' actualizaPlaneacion suma la salida al renglón de la orden.
                 Assert.Equal(10D, CDec(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
@@ -427,6 +465,8 @@ Public Class AlmacenTests
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM planea_produccion WHERE orden=9470")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9470 AND ctipodoc=1000")
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
         End Try
     End Sub
 
@@ -484,6 +524,29 @@ Public Class AlmacenTests
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM planea_produccion WHERE orden=9471")
+        End Try
+    End Sub
+
+    ' FrmAlm07: el "..." del concepto lista las entradas que permite la lista de conceptos del usuario
+    ' 9471 (ElaboraFiltro, como Movimientos en automático) y deja el elegido en el documento.
+    <Fact>
+    Public Sub EntradaPorDevolucionEligeSuConceptoEnLaBusqueda()
+        AbreEmpresaDemo()
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9471"
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9471, '1,3,', 1000)")
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
+                Using EligeEnBusqueda("1", avisos)
+                    Llama(frm, "Button2_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.Equal("1|ENTRADA AL ALMACÉN", frm.txtCodConcep.Text & "|" & frm.txtDesConcep.Text.Trim)
+            End Sub)
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM tblconceptostk WHERE ident=9471 AND ctipodoc=1000")
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
         End Try
     End Sub
 
@@ -570,8 +633,10 @@ Public Class AlmacenTests
     End Sub
 
     ' Trabajo: FrmAlm03 Modificación seguimiento Producción. Entrada 9480 (concepto 1) de la orden 9480
-    ' con dos partidas de PT001 (lotes LT-9480 y LT-9481, ya acumulados): se elige el tipo y el folio
-    ' con F3, Aceptar lleva la cantidad cambiada al movimiento y Eliminar quita la otra partida.
+    ' con dos partidas de PT9480 (lotes LT-9480 y LT-9481, ya acumulados): se elige el tipo y el folio
+    ' con F3; bajar una partida más allá de las existencias del anfitrión se rechaza con su aviso y no
+    ' cambia nada; Aceptar lleva la cantidad cambiada al movimiento y a su lote, y Eliminar quita la
+    ' otra partida y la saca de su lote.
     <Fact>
     Public Sub ModificacionDeSeguimientoCambiaYEliminaPartidas()
         AbreEmpresaDemo()
@@ -580,16 +645,21 @@ Public Class AlmacenTests
                         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9480")
                         Sql("DELETE FROM planea_produccion WHERE orden=9480")
                         Sql("DELETE FROM acumuladolotestk WHERE lote IN ('LT-9480', 'LT-9481')")
+                        Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO=9480")
+                        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9480")
                     End Sub
         borra()
+        ' De las 8 que entraron (5 + 3) ya salieron 7: el sistema administrativo tiene 1 en el almacén 1.
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9480, 'PT9480', 'PRODUCTO 9480')")
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CTIPOEXISTENCIA, CENTRADASPERIODO" & Now.Month & ", CSALIDASPERIODO" & Now.Month & ") VALUES (1, 9480, 1, 1, 8, 7)")
         If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDCONCEPTODOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CTEXTOEXTRA1) VALUES (9480, 1, 32, 9480, @p0, '9480->OP')", Date.Today)
         For Each m In {New Object() {9480, 5, "LT-9480"}, New Object() {9481, 3, "LT-9481"}}
-            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1, CTEXTOEXTRA2, CIMPORTEEXTRA3, CAFECTAEXISTENCIA) VALUES (@p0, 9480, 32, 1, 1, @p1, '9480->OP', @p2, 1, 1)", m)
-            Sql("INSERT INTO acumuladolotestk (Cidprodu01, Lote, Cunidades, Cidalmacen) VALUES (1, @p1, @p0, 1)", m(1), m(2))
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1, CTEXTOEXTRA2, CIMPORTEEXTRA3, CAFECTAEXISTENCIA) VALUES (@p0, 9480, 32, 9480, 1, @p1, '9480->OP', @p2, 1, 1)", m)
+            Sql("INSERT INTO acumuladolotestk (Cidprodu01, Lote, Cunidades, Cidalmacen) VALUES (9480, @p1, @p0, 1)", m(1), m(2))
         Next
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
-            "VALUES (9480, '', 'OP', '', '1', '0', 'PT001', 1, 1, '1', 10, 10, 'PT001', 0, 8, 0, 0, 0, 0, 1)")
+            "VALUES (9480, '', 'OP', '', '1', '0', 'PT9480', 9480, 1, '1', 10, 10, 'PT9480', 0, 8, 0, 0, 0, 0, 1)")
         Dim avisos As New List(Of String)
         Try
             EnCulturaMx(Sub()
@@ -605,8 +675,13 @@ Public Class AlmacenTests
                     End Using
                     Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
                     Dim fila = Function(lote As String) frm.DgvMovAlmacen.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("lote2").Value) = lote)
+                    fila("LT-9481").Cells("cant").Value = "1"
+                    Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    Assert.Equal("No se puede realizar este movimiento, debido a que tendria existencias negativas en Adminpaq", frm.LblInfo.Text)
+                    fila("LT-9481").Cells("cant").Value = "3"
                     fila("LT-9480").Cells("cant").Value = "7"
                     Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    Assert.Equal("la operación se realizó de forma exitosa", frm.LblInfo.Text)
                     frm.DgvMovAlmacen.CurrentCell = fila("LT-9481").Cells(0)
                     Using ContestaSi(avisos)
                         Llama(frm, "tsbEliminar_Click", frm, EventArgs.Empty)
@@ -615,6 +690,7 @@ Public Class AlmacenTests
                 End Using
                 Assert.Equal({"Deseas eliminar la partida seleccionada"}, avisos.ToArray)
                 Assert.Equal({"9480|7"}, Sql("SELECT CIDMOVIMIENTO, CUNIDADES FROM admMovimientos WHERE CIDDOCUMENTO=9480").Rows.Cast(Of DataRow).Select(Function(f) f(0) & "|" & CDbl(f(1))).ToArray)
+                Assert.Equal({"LT-9480|7", "LT-9481|0"}, Sql("SELECT Lote, Cunidades FROM acumuladolotestk WHERE lote IN ('LT-9480', 'LT-9481') ORDER BY Lote").Rows.Cast(Of DataRow).Select(Function(f) CStr(f(0)).Trim & "|" & CDbl(f(1))).ToArray)
             End Sub)
         Finally
             borra()

@@ -14,27 +14,43 @@ Public Class ComprasEmbarquesTests
         OdbConnection.iDecimalesPrecioVenta = 2
     End Sub
 
+    ' Unidades de Embarques desde el menú: Nuevo, los datos y el día de "no circula" tecleado (un solo
+    ' dígito) y Guardar dejan la unidad en el catálogo con el estado escogido.
     <Fact>
     Public Sub UnidadDeEmbarqueNuevaSeGuardaEnElCatalogo()
         AbreEmpresaDemo()
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
-        If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=30").Rows.Count = 0 Then
-            Sql("INSERT INTO tblconceptostk VALUES (1, 'D', 'Disponible', 'Embarques', 30, 0)")
-        End If
-        Dim frm As New FrmEmb03
-        frm.Show()
-        Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
-        CType(Campo(frm, "txtIdTrans"), TextBox).Text = "9131"
-        CType(Campo(frm, "txtTrans"), TextBox).Text = "Camión prueba"
-        CType(Campo(frm, "txtPlacas"), TextBox).Text = "ABC-123"
-        CType(Campo(frm, "txtNocircula"), TextBox).Text = "3"
-        Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-
-        Dim dt As DataTable = Sql("SELECT Nombre, Placas, Nocircula FROM cat_unidades WHERE Unidad=@p0", 9131)
-        Assert.Equal(1, dt.Rows.Count)
-        Assert.Equal("Camión prueba", dt.Rows(0)("Nombre").ToString.Trim)
-        Assert.Equal(3, CInt(dt.Rows(0)("Nocircula")))
-        Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
+        Dim estado As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=30").Rows.Count = 0
+        If estado Then Sql("INSERT INTO tblconceptostk VALUES (1, 'D', 'Disponible', 'Embarques', 30, 0)")
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of FrmEmb03)("M45002", avisos,
+                Sub(frm)
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "txtIdTrans"), TextBox).Text = "9131"
+                    CType(Campo(frm, "txtTrans"), TextBox).Text = "Camión prueba"
+                    CType(Campo(frm, "txtPlacas"), TextBox).Text = "ABC-123"
+                    Dim dia As TextBox = CType(Campo(frm, "txtNocircula"), TextBox)
+                    dia.Text = ""
+                    Dim tecla As New KeyPressEventArgs("3"c)
+                    Llama(frm, "txtNocircula_KeyPress", dia, tecla)
+                    Assert.False(tecla.Handled)   ' el dígito entra
+                    dia.Text = "3"
+                    dia.Select(1, 0)
+                    tecla = New KeyPressEventArgs("4"c)
+                    Llama(frm, "txtNocircula_KeyPress", dia, tecla)
+                    Assert.True(tecla.Handled)    ' un segundo dígito no
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                End Sub)
+            Assert.Empty(avisos)
+            Dim dt As DataTable = Sql("SELECT Nombre, Placas, Nocircula, Estado FROM cat_unidades WHERE Unidad=@p0", 9131)
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal("Camión prueba", dt.Rows(0)("Nombre").ToString.Trim)
+            Assert.Equal(3, CInt(dt.Rows(0)("Nocircula")))
+        Finally
+            Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9131)
+            If estado Then Sql("DELETE FROM tblconceptostk WHERE ctipodoc=30")
+        End Try
     End Sub
 
     ' Dos unidades guardadas una tras otra quedan en la rejilla, y Salir después de guardar cierra
@@ -146,18 +162,6 @@ Public Class ComprasEmbarquesTests
             OdbConnection.lDatosComp.Clear()
         End Try
     End Sub
-    ' Acepta los avisos modales (MsgBox) como lo haría el usuario: el timer corre dentro del ciclo
-    ' de mensajes del aviso y lo cierra.
-    Private Shared Function AceptaAvisos() As Timer
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name.Contains("MessageBox") Then f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     Private Shared Sub BorraOrdenDePrueba()
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=@p0)", 9133)
@@ -185,19 +189,23 @@ Public Class ComprasEmbarquesTests
         OdbConnection.lDatosComp.Clear()
         OdbConnection.lDatosComp.Add(Partida("PRV9", "MP001", 12.75))
         Try
-            Dim frm As New FrmCmp01
-            frm.Show()
-            CType(Campo(frm, "cmbConceptoCom"), ComboBox).SelectedValue = "OC9"
-            Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)   ' MRP: un solo proveedor, sin escoger
-            Assert.Equal("PROVEEDOR PRUEBA", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
-            Assert.Equal("1.00", CType(Campo(frm, "txtTipo"), TextBox).Text)
-            Using avisos As Timer = AceptaAvisos()   ' "El documento: N se cargo correctamente"
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                ' Guardar vuelve a leer la órden en bgwLlenar, por la conexión compartida.
-                Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
-                Do While lector.IsBusy
-                    Application.DoEvents()
-                Loop
+            Using frm As New FrmCmp01   ' cerrada al final: la opción del menú abre otra
+                frm.Show()
+                CType(Campo(frm, "cmbConceptoCom"), ComboBox).SelectedValue = "OC9"
+                Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)   ' MRP: un solo proveedor, sin escoger
+                Assert.Equal("PROVEEDOR PRUEBA", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
+                Assert.Equal("1.00", CType(Campo(frm, "txtTipo"), TextBox).Text)
+                Assert.Equal(10.0, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                Dim avisos As New List(Of String)
+                Using t As Timer = CierraAvisos(avisos)
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    ' Guardar vuelve a leer la órden en bgwLlenar, por la conexión compartida.
+                    Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
+                    Do While lector.IsBusy
+                        Application.DoEvents()
+                    Loop
+                End Using
+                Assert.Equal("El documento: 1 se cargo correctamente", avisos.Single())
             End Using
 
             Dim doc As DataTable = Sql("SELECT D.CIDDOCUMENTO, C.CCODIGOCLIENTE FROM admDocumentos D INNER JOIN admClientes C ON D.CIDCLIENTEPROVEEDOR=C.CIDCLIENTEPROVEEDOR WHERE D.CIDCONCEPTODOCUMENTO=@p0", 9133)
@@ -215,45 +223,71 @@ Public Class ComprasEmbarquesTests
     End Sub
 
     Private Shared Sub BorraOrdenManual()
-        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2)")
-        Sql("DELETE FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=2")
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341)")
+        Sql("DELETE FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341")
+        Sql("DELETE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=9341")
     End Sub
 
-    ' Órden de compra capturada a mano con el concepto y el proveedor del sembrado: cada partida
-    ' toma el producto de la búsqueda, su precio y cantidad escritos, y Guardar la deja con sus
-    ' dos movimientos en el sistema administrativo.
+    ' Órden de compra desde el menú: Nuevo, el proveedor y dos partidas (producto de la búsqueda,
+    ' cantidad con decimales y precio escritos) dan el total de productos; Guardar la deja en el
+    ' sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar
+    ' la rechaza, y el folio tecleado la abre de nuevo.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
         BorraOrdenManual()
+        Sql("INSERT INTO admClientes (CIDCLIENTEPROVEEDOR, CCODIGOCLIENTE, CRAZONSOCIAL, CRFC, CTIPOCLIENTE, CESTATUS, CIDMONEDA, CIDMONEDA2, CDESCUENTOMOVTO) VALUES (9341,'PRV9341','FERRETERA 9341','FER010101AAA',3,1,1,1,0)")
         Dim avisos As New List(Of String)
+        Dim folio As String = ""
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmCmp01
-                frm.Show()
-                CType(Campo(frm, "TxtCodigo"), TextBox).Text = "P001"
-                Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
-                Assert.Equal("PROVEEDOR DEMO SA DE CV", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
-                Dim compras As DataGridView = CType(Campo(frm, "DgvCompras"), DataGridView)
-                For Each p In {New With {.Codigo = "MP001", .Cantidad = "10", .Precio = "12.5"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = "3.2"}}
-                    If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
-                    Dim fila As Integer = compras.RowCount - 1
-                    compras.CurrentCell = compras.Item(0, fila)
-                    compras.Item(0, fila).Value = p.Codigo
-                    Llama(frm, "obtenerPrd")   ' lo que hace escoger el producto en la búsqueda
-                    compras.Item("Calmacen", fila).Value = "1"
-                    compras.Item("Ccantidad", fila).Value = p.Cantidad
-                    compras.Item("Cprecio", fila).Value = p.Precio
-                    Llama(frm, "calculo", fila)
-                Next
-                Assert.Empty(avisos)
-                Assert.Equal(125.0, CDbl(compras.Item("Cneto", 0).Value))
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
-                Espera(Function() Not lector.IsBusy)
-            End Using
-            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=2 ORDER BY M.CIDPRODUCTO")
+            EnLaOpcion(Of FrmCmp01)("M20001", avisos,
+                Sub(frm)
+                    Dim compras As DataGridView = CType(Campo(frm, "DgvCompras"), DataGridView)
+                    Dim escribe = Sub(columna As String, fila As Integer, valor As String)
+                                      compras.CurrentCell = compras.Item(columna, fila)
+                                      compras.CurrentCell.Value = valor
+                                      frm.GetType().GetField("columna", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, compras.CurrentCell.ColumnIndex)
+                                      Llama(frm, "DgvCompras_CellEndEdit", compras, New DataGridViewCellEventArgs(compras.CurrentCell.ColumnIndex, fila))
+                                  End Sub
+                    Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)
+                    Llama(frm, "TsbNuevo_Click", frm, EventArgs.Empty)
+                    folio = CType(Campo(frm, "txtFolio"), TextBox).Text
+                    CType(Campo(frm, "TxtCodigo"), TextBox).Text = "PRV9341"
+                    Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
+                    Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
+                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "10.5", .Precio = "12.5"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = "3.2"}}
+                        If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
+                        Dim fila As Integer = compras.RowCount - 1
+                        compras.CurrentCell = compras.Item(0, fila)
+                        compras.Item(0, fila).Value = p.Codigo
+                        Llama(frm, "obtenerPrd")   ' lo que hace escoger el producto en la búsqueda
+                        escribe("Calmacen", fila, "1")
+                        escribe("Ccantidad", fila, p.Cantidad)
+                        escribe("Cprecio", fila, p.Precio)
+                    Next
+                    Assert.Empty(avisos)
+                    Assert.Equal(131.25, CDbl(compras.Item("Cneto", 0).Value))
+                    Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Espera(Function() Not lector.IsBusy)
+                    Assert.Equal({"El documento: " & folio & " se cargo correctamente"}, avisos)
+                    Assert.Equal("PRV9341", CType(Campo(frm, "TxtCodigo"), TextBox).Text)   ' la órden guardada, otra vez en pantalla
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                    Assert.Equal("El documento ya ha sido guardado", avisos.Last())
+
+                    Llama(frm, "tsbCancelar_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "txtFolio"), TextBox).Text = folio
+                    Llama(frm, "txtFolio_LostFocus", frm, EventArgs.Empty)
+                    Espera(Function() Not lector.IsBusy)
+                    Assert.Equal(2, avisos.Count)
+                    Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text)
+                    Assert.Equal({"MP001", "MP002"}, compras.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Ccodigo").Value)).Where(Function(c) c <> "").OrderBy(Function(c) c).ToArray())
+                    Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                End Sub)
+            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
             Assert.Equal(2, mov.Rows.Count)
-            Assert.Equal({10.0, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
+            Assert.Equal({10.5, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
             Assert.Equal(12.5, CDbl(mov.Rows(0)("CPRECIO")))
         Finally
             BorraOrdenManual()
@@ -397,12 +431,14 @@ Public Class ComprasEmbarquesTests
 
                 Llama(frm, "tstExcel_Click", frm, EventArgs.Empty)
                 Assert.Empty(avisos)
-                Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f))
-                Using xl As New ClosedXML.Excel.XLWorkbook(libro)
-                    Dim celdas = xl.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
-                    Assert.Contains("Proyección de compra", celdas)
-                    Assert.Contains("MP001", celdas)
-                End Using
+                ' El libro nuevo de la carpeta temporal que trae la proyección (otras pruebas también dejan libros ahí).
+                Dim celdasDe = Function(f As String)
+                                   Using xl As New ClosedXML.Excel.XLWorkbook(f)
+                                       Return xl.Worksheet(1).CellsUsed().Select(Function(c) c.GetString()).ToList()
+                                   End Using
+                               End Function
+                Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)).Single(Function(f) celdasDe(f).Contains("Proyección de compra"))
+                Assert.Contains("MP001", celdasDe(libro))
                 IO.File.Delete(libro)
 
                 ' Crear Orden: la materia prima escogida pasa a la órden de compra con su proveedor.
@@ -475,6 +511,8 @@ Public Class ComprasEmbarquesTests
         Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'E9821', 1), ('0', 'E9821', 3)")
         Sql("INSERT INTO acumuladolotestk (Cidprodu01, Cunidades, lote, Disponible, Cidalmacen) VALUES (1, 50, @p0, 1, 1), (3, 20, @p1, 1, 1)", "9821" & letra & "01", "9821" & letra & "02")
         Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Camioneta 9821','CM-9821',1,1)", 9821)
+        ' Un motivo de suspensión del catálogo de ventas (FrmGen08 los captura).
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (@p0, 'V', 'Motivo 9821', 'Ventas', 40, 0)", 9821)
         Return agregados
     End Function
 
@@ -486,6 +524,8 @@ Public Class ComprasEmbarquesTests
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", 9821)
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9821)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='P'", 9821)
+        Sql("DELETE FROM seguimientolog WHERE cfolio=@p0 AND tipodoc='P'", 9821)
+        Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=40", 9821)
         Sql("DELETE FROM estruc_producto WHERE codigo='E9821'")
         Sql("DELETE FROM acumuladolotestk WHERE lote LIKE '9821%'")
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9821)
@@ -550,41 +590,73 @@ Public Class ComprasEmbarquesTests
                 Assert.Equal(0, Sql("SELECT folio FROM mov_embarque WHERE folio=@p0", CLng(folio)).Rows.Count)
                 Assert.Equal(0, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0", CLng(folio)).Rows.Count)
                 Assert.Equal(50.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
+
+                ' Suspensión del pedido sin embarques, con la clave del usuario y un motivo: queda en su bitácora (53).
+                avisos.Clear()
+                CType(Campo(hoja, "txtPwd"), TextBox).Text = "admin"
+                Dim motivo As ComboBox = CType(Campo(hoja, "CmbMotivo"), ComboBox)
+                motivo.SelectedIndex = motivo.Items.Cast(Of DataRowView).ToList().FindIndex(Function(o) CInt(o("Ident")) = 9821)
+                Llama(hoja, "ToolStripButton1_Click", hoja, EventArgs.Empty)
+                Assert.Empty(avisos)
+                Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=53 AND observacio=@p0", 9821).Rows.Count)
             End Using
         Finally
             BorraPedidoAEmbarcar(agregados)
         End Try
     End Sub
 
-    ' Mover a folio: las partidas cargadas de una hoja pasan al folio abierto que se escoge (por su
-    ' idemb) y la hoja muestra el folio nuevo.
+    ' Hoja de Embarques desde el menú, con la hoja 9831 cargada: marcar Mover en sus dos partidas (el
+    ' clic en la casilla) deja Mover unidad cambiar la unidad de la hoja; luego, con sólo la segunda
+    ' marcada, Mover a un folio ya existente pasa esa partida (por su idemb) al folio abierto que se
+    ' escoge, la otra se queda, y la hoja muestra el folio nuevo.
     <Fact>
     Public Sub MoverAFolioPasaLasPartidasAlFolioEscogido()
         AbreEmpresaDemo()
         BorraHojasAMover()
-        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (9831,'Torton 9831','TT-9831',2,1)")
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (9831,'Torton 9831','TT-9831',2,1), (9833,'Rabón 9833','RB-9833',4,1)")
         For Each folio As Integer In {9831, 9832}
             Sql("INSERT INTO doc_embarque (Folio,Fecha,Unidad,Elaboro,Instruccio,Estatus) VALUES (@p0,@p1,9831,'Luis','Andén 3',0)", folio, New Date(2030, 3, 5))
         Next
         For Each lote As String In {"L9831", "L9832"}
             Sql("INSERT INTO mov_embarque (folio,empresa,pedido,encabezado,idclien01,crazonso01,pedidocli,cidprodu01,cnombrep01,lote,op,cantidad,formaemp,piezasemp,observacio,movorigen,statusemb,tipoemb,partida,smaquila,cidalmacen,movfinal,identpar) " &
-                "VALUES (9831,'',9831,'',1,'CLIENTE 9831','OC-9831',1,'PRODUCTO 9831',@p0,'',10,'Caja',5,'',0,0,0,'01',0,1,0,0)", lote)
+                "VALUES (9831,'',9831,'',1,'CLIENTE 9831','OC-9831',1,'PRODUCTO 9831',@p0,'',10.5,'Caja',5,'',0,0,0,'01',0,1,0,0)", lote)
         Next
         Dim avisos As New List(Of String)
         Try
-            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
-                hoja.Show()
-                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
-                hoja.txtFolio.Text = "9831"
-                Llama(hoja, "despliega")
-                Dim combo As ComboBox = CType(Campo(hoja, "cmbFolio"), ComboBox)
-                combo.Items.Add("9832")
-                combo.SelectedIndex = 0
-                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-                Assert.Equal(2, Sql("SELECT lote FROM mov_embarque WHERE folio=9832").Rows.Count)
-                Assert.Equal(0, Sql("SELECT lote FROM mov_embarque WHERE folio=9831").Rows.Count)
-                Assert.Equal("9832", hoja.txtFolio.Text)
-            End Using
+            EnLaOpcion(Of FrmEmb01)("M45001", avisos,
+                Sub(hoja)
+                    ContestaSi(New List(Of String))   ' "¿Deseas salir del módulo sin guardar cambios?" al cerrar
+                    Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                    hoja.txtFolio.Text = "9831"
+                    Llama(hoja, "despliega")
+                    Dim rejilla As DataGridView = CType(Campo(hoja, "dgvEmbarques"), DataGridView)
+                    Dim fila = Function(lote As String) rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("lote").Value).Trim = lote)
+                    ' El clic en la casilla Mover: la casilla cambia en edición y la rejilla avisa el clic en su contenido.
+                    Dim marca = Sub(lote As String)
+                                    Dim celda As DataGridViewCell = fila(lote).Cells("dActivo")
+                                    rejilla.CurrentCell = celda
+                                    rejilla.BeginEdit(False)
+                                    CType(celda, DataGridViewCheckBoxCell).EditingCellFormattedValue = Not CBool(If(celda.Value, False))
+                                    rejilla.NotifyCurrentCellDirty(True)
+                                    GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(rejilla, {New DataGridViewCellEventArgs(celda.ColumnIndex, celda.RowIndex)})
+                                End Sub
+                    marca("L9831") : marca("L9832")
+                    Using EligeEnBusqueda("9833", avisos)
+                        Llama(hoja, "MoverUnidadToolStripMenuItem_Click", hoja, EventArgs.Empty)
+                    End Using
+                    Assert.True(avisos.Count = 0, CType(Campo(hoja, "LblInfo"), Label).Text & String.Join(" | ", avisos))
+                    Assert.Equal(9833, CInt(Sql("SELECT Unidad FROM doc_embarque WHERE Folio=9831").Rows(0)(0)))
+
+                    marca("L9831")   ' se quita: sólo L9832 se mueve
+                    Llama(hoja, "moverFolioExistente_Click", hoja, EventArgs.Empty)
+                    Assert.Equal({"L9832"}, rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("lote").Value).Trim).ToArray())
+                    Dim combo As ComboBox = CType(Campo(hoja, "cmbFolio"), ComboBox)
+                    combo.SelectedIndex = combo.Items.IndexOf("9832")
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                    Assert.Equal("9832", hoja.txtFolio.Text)
+                End Sub)
+            Assert.Equal({"L9832"}, Sql("SELECT lote FROM mov_embarque WHERE folio=9832").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim).ToArray())
+            Assert.Equal({"L9831"}, Sql("SELECT lote FROM mov_embarque WHERE folio=9831").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim).ToArray())
         Finally
             BorraHojasAMover()
         End Try
@@ -593,6 +665,6 @@ Public Class ComprasEmbarquesTests
     Private Shared Sub BorraHojasAMover()
         Sql("DELETE FROM mov_embarque WHERE pedido=9831")
         Sql("DELETE FROM doc_embarque WHERE Folio IN (9831, 9832)")
-        Sql("DELETE FROM cat_unidades WHERE Unidad=9831")
+        Sql("DELETE FROM cat_unidades WHERE Unidad IN (9831, 9833)")
     End Sub
 End Class

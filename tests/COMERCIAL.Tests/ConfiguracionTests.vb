@@ -69,86 +69,101 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' Control de Procesos (FrmCng01) desde el menú termina de cargar (sólo con su pestaña; las rejillas de correos
+    ' que quita no se tocan); los procesos marcados a un usuario se guardan como la suma de
+    ' sus valores (autoproces) y se ven marcados al volver a elegirlo tras la recarga; cada proceso queda
+    ' controlado (validar) mientras algún usuario lo tenga, y un segundo Guardar no lo cambia.
     <Fact>
-    Public Sub AutorizarProcesosEnFrmCng01GuardaLaSumaDeLosValoresEnAutoproces()
+    Public Sub AutorizarProcesosEnFrmCng01GuardaLaSumaYSeVenAlVolverAlUsuario()
         AbreEmpresaDemo()
-        ' Un proceso autorizable (tblconfiguraciontk ctipodoc 110) con su valor.
-        Dim mantto As New ClsManttoTablas
-        mantto.operacion("DELETE FROM tblconfiguraciontk WHERE ctipodoc=110 AND ident=91")
-        mantto.operacion("INSERT INTO tblconfiguraciontk(ident, valor, descrip, validar, ctipodoc) VALUES (91, 4, 'Proceso de prueba', 0, 110)")
-        Using frm As New FrmCng01
-            Asigna(frm, "rutactual", "adEmpresaDemo")
-            Asigna(frm, "rutatemp", "CompacWAdmin")
-            Llama(frm, "CargarUsuarios")
-            Llama(frm, "CargarProcesos")
-            Dim usuarios As DataTable = frm.GetType().GetField("dttAutorUsuarios", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
-            Dim procesos As DataTable = frm.GetType().GetField("dttAutorProcesos", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)
-            frm.CreateControl()
-            frm.dgvAutorUsuarios.DataSource = usuarios
-            frm.dgvAutorProcesos.DataSource = procesos
-            usuarios.AcceptChanges()
-            Dim esperado As Integer = CInt(procesos.Rows(0)("valor"))
-            procesos.Rows(0)("autoproces") = "True"
-            frm.dgvAutorUsuarios.CurrentCell = frm.dgvAutorUsuarios(0, 0)
-            Llama(frm, "AgregarAutorProcesos")
-            Dim idUser As Integer = CInt(usuarios.Rows(0)("iduser"))
-            Llama(frm, "GuardarAutorProcesUsuarios")
-            OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-            Dim guardado As String = New CLSdevuelveDts().DevuelveValor("autoproces", "tbl00001tk", "WHERE iduser=" & idUser, "I")
-            Call New ClsManttoTablas().operacion("UPDATE tbl00001tk SET autoproces=0 WHERE iduser=" & idUser)
-            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-            mantto.operacion("DELETE FROM tblconfiguraciontk WHERE ctipodoc=110 AND ident=91")
-            Assert.Equal(CStr(esperado), guardado)
-        End Using
-    End Sub
-
-    ' FrmCng01 abre con sólo la pestaña de Control de procesos: termina de cargar (datCargados = 1) y
-    ' muestra los usuarios y los procesos, sin tocar las rejillas de la pestaña de correos que quitó.
-    <Fact>
-    Public Sub ControlDeProcesosDeFrmCng01TerminaDeCargar()
-        AbreEmpresaDemo()
+        Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93)")
+        Dim validar As DataTable = Sql("SELECT ident, validar FROM tblconfiguraciontk WHERE ctipodoc = 110")
+        Dim correo As DataTable = Sql("SELECT ident, clave, descrip, depto, ctipodoc, valida FROM tblconceptostk WHERE ctipodoc IN (5000, 5003)")
+        Sql("INSERT INTO tblconfiguraciontk(ident, valor, descrip, validar, ctipodoc) VALUES (91, 1024, 'PRUEBA A', 0, 110), (92, 2048, 'PRUEBA B', 1, 110), (93, 4096, 'PRUEBA C', 1, 110)")
+        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+        Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
+        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, autoproces) VALUES (9611, 'PRUEBA', '', 'PROCESOS', 'prc9611', 1, 0, 0)" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF")
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         Dim avisos As New List(Of String)
-        Dim t = CierraAvisos(avisos)
-        Dim frm As New FrmCng01
+        Dim marcas As New List(Of Object)
+        Dim validarTrasGuardar As New List(Of String)
+        Dim estado = Function() String.Join(",", Sql("SELECT ident, validar FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93) ORDER BY ident").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & If(CBool(r(1)), 1, 0)))
         Try
-            frm.Show()
-            Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
-            Assert.Equal(1, CByte(Campo(frm, "datCargados")))
-            Assert.True(frm.dgvAutorUsuarios.RowCount > 0)
-            Assert.Equal("Proceso Terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
+            EnLaOpcion(Of FrmCng01)("M80001", avisos,
+                Sub(frm)
+                    Dim cargado = Sub() Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
+                    Dim usuario = Sub(id As Integer) frm.dgvAutorUsuarios.CurrentCell = frm.dgvAutorUsuarios.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("iduser").Value) = id).Cells("DataGridViewTextBoxColumn2")
+                    Dim proceso = Function(ident As Integer) frm.dgvAutorProcesos.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("cIdent").Value) = ident)
+                    cargado()
+                    Assert.Equal("Proceso Terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
+                    usuario(9611)
+                    proceso(91).Cells("autoproces").Value = True
+                    proceso(93).Cells("autoproces").Value = True
+                    frm.dgvAutorProcesos.CurrentCell = proceso(92).Cells("descrip")
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    cargado()
+                    validarTrasGuardar.Add(estado())
+                    usuario(1)
+                    usuario(9611)
+                    marcas.AddRange({91, 92, 93}.Select(Function(ident) proceso(ident).Cells("autoproces").Value))
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    cargado()
+                    validarTrasGuardar.Add(estado())
+                End Sub)
+            OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+            Assert.Equal(1024 + 4096, CInt(Sql("SELECT autoproces FROM tbl00001tk WHERE iduser = 9611").Rows(0)(0)))
+            ' Valores Boolean: con texto ("True") la casilla se pinta sin marca.
+            Assert.Equal(New Object() {True, False, True}, marcas.ToArray())
+            Assert.Equal({"91:1,92:0,93:1", "91:1,92:0,93:1"}, validarTrasGuardar.ToArray())
             Assert.Empty(avisos)
         Finally
-            t.Stop()
-            frm.Hide()
+            OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+            Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+            Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93)")
+            For Each r As DataRow In validar.Rows
+                Sql("UPDATE tblconfiguraciontk SET validar = @p0 WHERE ctipodoc = 110 AND ident = @p1", r("validar"), r("ident"))
+            Next
+            Sql("DELETE FROM tblconceptostk WHERE ctipodoc IN (5000, 5003)")
+            For Each r As DataRow In correo.Rows
+                Sql("INSERT INTO tblconceptostk(ident, clave, descrip, depto, ctipodoc, valida) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", r.ItemArray)
+            Next
         End Try
     End Sub
 
-    ' Alta de usuario (FrmGen07: Nuevo, datos, Guardar) en tbl00001tk de CompacWAdmin.
+    ' Usuarios (FrmGen07) desde el menú: Nuevo, datos, el puerto tecla a tecla y SSL, Guardar: el usuario
+    ' queda en tbl00001tk de CompacWAdmin con su puerto de tres cifras y SSL.
     <Fact>
     Public Sub UsuarioNuevoDeFrmGen07SeGuardaEnTbl00001tk()
         AbreEmpresaDemo()
-        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-        Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
-        ' Sin Dispose: su HandleDestroyed llama a Dispose y bajo Mono se repite sin fin.
-        Dim frm As New FrmGen07
-        Try
-            Llama(frm, "FrmUsuarios_Load", frm, EventArgs.Empty)
-            Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
-            CType(Campo(frm, "txtClave"), TextBox).Text = "USRT"
-            CType(Campo(frm, "txtNombre"), TextBox).Text = "ANA"
-            CType(Campo(frm, "txtPaterno"), TextBox).Text = "PEREZ"
-            CType(Campo(frm, "txtCorreo"), TextBox).Text = "ana@ejemplo.mx"
-            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-            frm.Hide()
-            Dim dt As DataTable = Sql("SELECT nombre, paterno, email, puerto, acceso FROM tbl00001tk WHERE clave = @p0", "USRT")
-            Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
-            Assert.Equal("ANA", dt.Rows(0)("nombre").ToString.Trim)
-            Assert.Equal("PEREZ", dt.Rows(0)("paterno").ToString.Trim)
-            Assert.Equal("ana@ejemplo.mx", dt.Rows(0)("email").ToString.Trim)
-            Assert.Equal(25, CInt(dt.Rows(0)("puerto")))
-        Finally
-            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
-        End Try
+        Dim avisos As New List(Of String)
+        Dim dt As DataTable = Nothing
+        EnLaOpcion(Of FrmGen07)("M80002", avisos,
+            Sub(frm)
+                Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
+                Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                CType(Campo(frm, "txtClave"), TextBox).Text = "USRT"
+                CType(Campo(frm, "txtNombre"), TextBox).Text = "ANA"
+                CType(Campo(frm, "txtPaterno"), TextBox).Text = "PEREZ"
+                CType(Campo(frm, "txtCorreo"), TextBox).Text = "ana@ejemplo.mx"
+                Dim puerto As TextBox = CType(Campo(frm, "txtPuerto"), TextBox)
+                puerto.Text = ""
+                For Each c As Char In "587"
+                    Dim tecla As New KeyPressEventArgs(c)
+                    Llama(frm, "txtPuerto_KeyPress", puerto, tecla)
+                    If Not tecla.Handled Then puerto.AppendText(tecla.KeyChar)
+                Next
+                CType(Campo(frm, "chkSSL"), CheckBox).Checked = True
+                Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                dt = Sql("SELECT nombre, paterno, email, puerto, seguridad FROM tbl00001tk WHERE clave = @p0", "USRT")
+                Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
+            End Sub)
+        Assert.Empty(avisos)
+        Assert.Equal("ANA", dt.Rows(0)("nombre").ToString.Trim)
+        Assert.Equal("PEREZ", dt.Rows(0)("paterno").ToString.Trim)
+        Assert.Equal("ana@ejemplo.mx", dt.Rows(0)("email").ToString.Trim)
+        Assert.Equal(587, CInt(dt.Rows(0)("puerto")))
+        Assert.True(CBool(dt.Rows(0)("seguridad")))
     End Sub
 
     ' FrmGen07: un clic en el renglón del usuario llena sus datos; Guardar los cambia y Eliminar (Sí) lo borra.
@@ -173,6 +188,7 @@ Public Class ConfiguracionTests
             CType(Campo(frm, "txtMaterno"), TextBox).Text = "SOTO"
             Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
             Assert.Equal("SOTO", Sql("SELECT materno FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0).ToString.Trim)
+            Assert.True(CBool(Sql("SELECT seguridad FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0)))
             grid.CurrentCell = renglon()
             Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
             Dim si = Comun.ContestaSi(avisos)
@@ -360,75 +376,110 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
-    ' Días no laborales (FrmRh01): Nuevo, máquina, ciclo y fecha, Guardar; luego Eliminar ese renglón.
+    ' Elige en el combo de conceptos de FrmRh01 el del ident dado, como el usuario.
+    Private Shared Sub EligeConcepto(frm As FrmRh01, ident As Integer)
+        Dim conceptos = CType(Campo(frm, "cmbConcepto"), ComboBox)
+        conceptos.SelectedIndex = Enumerable.Range(0, conceptos.Items.Count).First(Function(k) CInt(CType(conceptos.Items(k), DataRowView)("ident")) = ident)
+    End Sub
+
+    ' Días no laborales (FrmRh01) desde el menú: Nuevo, máquina, ciclo y fecha, Guardar; Eliminar ese renglón;
+    ' luego DESCANSO GENERAL (concepto 1): un día para cada ciclo de cada turno, el primero incluido.
     <Fact>
     Public Sub DiaNoLaboralDeFrmRh01SeGuardaYSeElimina()
         AbreEmpresaDemo()
         SiembraMaquinas()
+        Dim general As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident = 1 AND ctipodoc = 80").Rows.Count = 0
+        ' Un turno sin número de ciclos (lo deja otra prueba) detiene la carga de ciclos: mientras tanto cuenta con 0.
+        Dim sinCiclos As Object() = Sql("SELECT idturno FROM tblturnos WHERE turnodiari IS NULL").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray()
+        Sql("UPDATE tblturnos SET turnodiari = 0 WHERE turnodiari IS NULL")
+        If general Then Sql("INSERT INTO tblconceptostk(ident, descrip, ctipodoc) VALUES (1, 'DESCANSO GENERAL', 80)")
         Dim avisos As New List(Of String)
-        Dim t = CierraAvisos(avisos)
-        Dim frm As New FrmRh01
         Try
-            EnCulturaMx(Sub()
-                frm.Show()
-                EsperaCarga(frm)
-                Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
-                CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
-                Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
-                CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
-                CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 3)
-                Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
-                EsperaCarga(frm)
-                Dim dt As DataTable = Sql("SELECT fecha, turno, concepto, idtblconce, idtblturno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901")
-                Assert.Equal(1, dt.Rows.Count)
-                Assert.Equal(New Date(2031, 3, 3), CDate(dt.Rows(0)("fecha")))
-                Assert.Equal({2, 9902, 9901}, {CInt(dt.Rows(0)("turno")), CInt(dt.Rows(0)("idtblconce")), CInt(dt.Rows(0)("idtblturno"))})
-                Assert.Equal("MANTTO 9902", dt.Rows(0)("concepto").ToString)
-                Dim dias = CType(Campo(frm, "dgvDiasNoLab"), DataGridView)
-                dias.CurrentCell = dias.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nmaquina").Value).Trim = "MQ9901").Cells("nfecha")
-                t.Stop()
-                Dim si = ContestaSi()
-                Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
-                si.Stop()
-                t.Start()
-                EsperaCarga(frm)
-                Assert.Equal(0, Sql("SELECT fecha FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
-                Assert.Empty(avisos)
-            End Sub)
+            EnCulturaMx(Sub() EnLaOpcion(Of FrmRh01)("M80006", avisos,
+                Sub(frm)
+                    EsperaCarga(frm)
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    EligeConcepto(frm, 9902)
+                    CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
+                    Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
+                    CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
+                    CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 3)
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    EsperaCarga(frm)
+                    Dim dt As DataTable = Sql("SELECT fecha, turno, concepto, idtblconce, idtblturno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901")
+                    Assert.Equal(1, dt.Rows.Count)
+                    Assert.Equal(New Date(2031, 3, 3), CDate(dt.Rows(0)("fecha")))
+                    Assert.Equal({2, 9902, 9901}, {CInt(dt.Rows(0)("turno")), CInt(dt.Rows(0)("idtblconce")), CInt(dt.Rows(0)("idtblturno"))})
+                    Assert.Equal("MANTTO 9902", dt.Rows(0)("concepto").ToString)
+                    Dim dias = CType(Campo(frm, "dgvDiasNoLab"), DataGridView)
+                    dias.CurrentCell = dias.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nmaquina").Value).Trim = "MQ9901").Cells("nfecha")
+                    Dim si = Comun.ContestaSi(avisos)
+                    Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+                    si.Stop()
+                    EsperaCarga(frm)
+                    Assert.Equal(0, Sql("SELECT fecha FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
+                    ' Tras recargar, el combo puede quedar en el concepto 1 sin sus ciclos: se elige otro y luego ése.
+                    EligeConcepto(frm, 9901)
+                    EligeConcepto(frm, 1)
+                    CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 4)
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    EsperaCarga(frm)
+                End Sub))
+            Assert.Equal({"¿Desea eliminar este día no laboral?"}, avisos.ToArray())
+            ' Cada ciclo de cada turno (el 9901 tiene dos), turno:ciclo.
+            Dim ciclos = Sql("SELECT idturno, turnodiari FROM tblturnos ORDER BY idturno").Rows.Cast(Of DataRow).SelectMany(Function(r) Enumerable.Range(1, CInt(r(1))).Select(Function(c) CInt(r(0)) & ":" & c))
+            Assert.Contains("9901:1", ciclos)
+            Assert.Equal(ciclos.ToArray(), Sql("SELECT idtblturno, turno FROM dias_no_laborales WHERE idtblconce = 1 AND fecha = '20310304' ORDER BY idtblturno, turno").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
         Finally
-            t.Stop()
-            frm.Hide()
+            Sql("DELETE FROM dias_no_laborales WHERE idtblconce = 1 AND fecha = '20310304'")
+            If general Then Sql("DELETE FROM tblconceptostk WHERE ident = 1 AND ctipodoc = 80")
+            For Each id In sinCiclos
+                Sql("UPDATE tblturnos SET turnodiari = NULL WHERE idturno = @p0", id)
+            Next
             BorraMaquinas()
         End Try
     End Sub
 
-    ' Saldo cero (FrmGen23) borra unas setenta tablas compartidas de la empresa: sólo se prueba que no borra
-    ' nada con una clave equivocada ni cuando la confirmación no se contesta con "Sí".
+    ' Saldo cero (FrmGen23) desde el menú: con una clave equivocada o sin "Sí" a la confirmación no borra nada; con la
+    ' clave del usuario y "Sí" vacía las tablas de la empresa abierta y lo avisa. Corre sobre una empresa propia
+    ' (adSaldoCero, con las tablas que el programa crea al abrirla) para no vaciar la empresa demo de las demás pruebas.
     <Fact>
-    Public Sub SaldoCeroSinClaveCorrectaNiConfirmacionNoBorraNada()
+    Public Sub SaldoCeroVaciaLaEmpresaAbiertaSoloConLaClaveYLaConfirmacion()
         AbreEmpresaDemo()
         SiembraMaquinas()
         Sql("INSERT INTO dias_no_laborales(fecha, turno, concepto, maquina, idtblconce, idtblturno) VALUES ('20310303', 1, 'PARO 9901', @p0, 9901, 9901)", "MQ9901")
-        Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
+        Dim principal = Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal
+        Sql("CREATE DATABASE adSaldoCero")
+        Call New ClsGeneraTablas().GeneraTablaComercial("adSaldoCero")
+        principal.PRutaEmpresa = "adSaldoCero"
+        OdbConnection.CreaConnection("adSaldoCero", OdbConnection.sTipoSistema)
+        Sql("INSERT INTO dias_no_laborales(fecha, turno, concepto, maquina, idtblconce, idtblturno) VALUES ('20310304', 1, 'DESCANSO GENERAL', 'N/A', 1, 1), ('20310304', 2, 'DESCANSO GENERAL', 'N/A', 1, 1)")
+        Sql("INSERT INTO tkscaract_valor(cidmodel01, cidprodu01, valorcarac) VALUES (1, 1, 'ROJO')")
+        Dim filas = Function() Sql("SELECT fecha FROM dias_no_laborales").Rows.Count + Sql("SELECT valorcarac FROM tkscaract_valor").Rows.Count
         Dim avisos As New List(Of String)
-        Dim t = CierraAvisos(avisos)
-        Dim frm As New FrmGen23
+        Dim mensajes As New List(Of String)
         Try
-            frm.Show()
-            frm.mskAcceso.Text = "otra"
-            Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
-            Assert.Equal("Contraseña incorrecta", frm.LblInfo.Text)
-            Assert.Empty(avisos)
-            frm.mskAcceso.Text = "admin"
-            Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
-            Assert.Equal({"Estás a punto de eliminar datos ¿Deseas continuar?"}, avisos.ToArray())
-            Assert.Equal(1, Sql("SELECT turno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
-            Assert.Equal(2, Sql("SELECT clave FROM maquinas WHERE clave IN (@p0, @p1)", "MQ9901", "MQ9902").Rows.Count)
+            EnLaOpcion(Of FrmGen23)("M85001", avisos,
+                Sub(frm)
+                    frm.mskAcceso.Text = "otra"
+                    Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+                    mensajes.Add(frm.LblInfo.Text & ":" & filas())
+                    frm.mskAcceso.Text = "admin"
+                    Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+                    mensajes.Add(filas().ToString)
+                    Dim si = Comun.ContestaSi(avisos)
+                    Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+                    si.Stop()
+                    mensajes.Add(frm.LblInfo.Text & ":" & filas())
+                End Sub)
+            Assert.Equal({"Contraseña incorrecta:3", "3", "Se han eliminado los registros:0"}, mensajes.ToArray())
+            Assert.Equal({"Estás a punto de eliminar datos ¿Deseas continuar?", "Estás a punto de eliminar datos ¿Deseas continuar?"}, avisos.ToArray())
         Finally
-            t.Stop()
-            frm.Hide()
-            BorraMaquinas()
+            principal.PRutaEmpresa = "adEmpresaDemo"
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         End Try
+        Assert.Equal(1, Sql("SELECT turno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901").Rows.Count)
+        BorraMaquinas()
     End Sub
 
     ' Validación de movimientos (FrmUti01, por orden): sobre el rango 9701..9702, las etapas MA-3 de

@@ -87,15 +87,16 @@ Public Class DestajoTests
     Public Sub AsignacionDeCuponesAbreConElFolioSiguiente()
         AbreEmpresaDemo()
         Dim ultimo As String = New CLSdevuelveDts().DevuelveValor("max(folio) folio", "tblcapturaoper", "", "S").Trim
-        Dim frm As FrmGen22 = AbreAsignacion()
-        Dim esperado As Integer = If(ultimo = "NULL" OrElse ultimo = "", 1, CInt(ultimo) + 1)
-        Assert.Equal(esperado.ToString, CType(Campo(frm, "txtFolio"), TextBox).Text)
-        Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
-        Assert.Equal(20, asignacion.Columns.Count)
-        Assert.Equal(12, asignacion.Columns("cFechaLab").Index)
-        Assert.Equal(11, CType(Campo(frm, "lblDst1"), List(Of Label)).Count)
-        Dim jornada As Double = CDbl(CType(Campo(frm, "txtMinJornadas"), TextBox).Text) - CDbl(CType(Campo(frm, "txtMinComida"), TextBox).Text)
-        Assert.Equal(jornada, CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text))
+        Using frm As FrmGen22 = AbreAsignacion()   ' cerrada al final: la opción del menú abre otra
+            Dim esperado As Integer = If(ultimo = "NULL" OrElse ultimo = "", 1, CInt(ultimo) + 1)
+            Assert.Equal(esperado.ToString, CType(Campo(frm, "txtFolio"), TextBox).Text)
+            Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
+            Assert.Equal(20, asignacion.Columns.Count)
+            Assert.Equal(12, asignacion.Columns("cFechaLab").Index)
+            Assert.Equal(11, CType(Campo(frm, "lblDst1"), List(Of Label)).Count)
+            Dim jornada As Double = CDbl(CType(Campo(frm, "txtMinJornadas"), TextBox).Text) - CDbl(CType(Campo(frm, "txtMinComida"), TextBox).Text)
+            Assert.Equal(jornada, CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text))
+        End Using
     End Sub
 
     ' El F3 del operario (btnProducto) llena el operario, no el capturista.
@@ -120,39 +121,79 @@ Public Class DestajoTests
         End Try
     End Sub
 
-    ' Grabar lee cada cupón escaneado como lo agrega la captura (fecha de movimiento en la columna 11,
-    ' de trabajo en la 12, estatus "0" en la 8) y graba los dos en tblcapturaoper.
+    ' Asignación de cupones desde el menú: con el operario escogido, cada código de barras tecleado
+    ' (Enter) agrega su cupón, los minutos suman piezas por minutos de la actividad, un código que no
+    ' existe no se agrega, y Grabar deja los dos cupones en tblcapturaoper a nombre del operario.
     <Fact>
     Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
         AbreEmpresaDemo()
-        EnCulturaMx(
-            Sub()
-                Dim avisos As New List(Of String)
-                Using t As Timer = CierraAvisos(avisos), frm As FrmGen22 = AbreAsignacion()
-                    Dim folio As String = CType(Campo(frm, "txtFolio"), TextBox).Text
-                    Dim asignacion As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
-                    asignacion.Rows.Clear()
-                    For Each cupon As Integer In {9221, 9222}
-                        asignacion.Rows.Add(cupon, "CB" & cupon, "PT001", "COSTURA", 10, 1, "08:15:00 a. m.", "A9", "0", "C", 12, "14/12/2026", "15/12/2026", 2.5, 15, 9220)
-                    Next
-                    Try
-                        Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
-                        Assert.Empty(avisos)
-                        Dim dt As DataTable = Sql("SELECT cupones, fecha, fechatra, cost_act, minu_act FROM tblcapturaoper WHERE folio=@p0 ORDER BY cupones", CInt(folio))
-                        Assert.Equal(2, dt.Rows.Count)
-                        Assert.Equal(New Date(2026, 12, 14), CDate(dt.Rows(1)("fecha")).Date)
-                        Assert.Equal(New Date(2026, 12, 15), CDate(dt.Rows(1)("fechatra")).Date)
-                        Assert.Equal(15.0, CDbl(dt.Rows(0)("minu_act")))
-                        Assert.Equal("1", asignacion.Item(8, 1).Value)
-                    Finally
-                        Sql("DELETE FROM tblcapturaoper WHERE folio=@p0", CInt(folio))
-                    End Try
-                End Using
-            End Sub)
+        BorraCuponesEscaneados()
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9241, 'P9241', 'PROCESO 9241')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9241, 'A9241', 'CORTE 9241', 2.5, 12, 1, 9241)")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9241, 'OP9241', 'OPERARIO 9241', 9241)")
+        Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) VALUES (9241, '0', 'MP001', 2, 1, 20, 20, 9241, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
+        Sql("INSERT INTO transacciodocto (folio, concep, serie, muestra) VALUES (9241, 'OP', '', 0)")
+        Sql("INSERT INTO tblCupones (Id, Id_docto, Id_prod, Id_act, Num_bulto, Num_piezas, Total_bult, Total_prod, Cod_barra, Fecha_crea, Id_user, Impreso, Estatus, Tipo_cupon, Id_ConImp, Min_CI, Id_proceso) " &
+            "VALUES (9241, 9241, 2, 9241, 1, 10, 2, 15.5, '924101', @p0, 1, 0, 1, 1, 0, 0, 9241), (9242, 9241, 2, 9241, 2, 5.5, 2, 15.5, '924102', @p0, 1, 0, 1, 1, 0, 0, 9241)", Today)
+        Dim etiqueta As Boolean = Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0
+        If etiqueta Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9241, 1, 'CUPON PRODUCTIVO 9241', 'CP', 110, 51)")
+        Dim dia As String = {"DOMINGO", "LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO"}(CInt(Now.DayOfWeek))
+        Dim agregados As New List(Of Integer)
+        For Each tipo As Integer In {661, 663}
+            If Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=@p0 AND descrip=@p1", tipo, dia).Rows.Count = 0 Then
+                Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (9241,@p0,@p1,0,@p2)", If(tipo = 661, 60, 480), dia, tipo)
+                agregados.Add(tipo)
+            End If
+        Next
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(
+                Sub()
+                    EnLaOpcion(Of FrmGen22)("M70002", avisos,
+                        Sub(frm)
+                            Using EligeEnBusqueda("OP9241", avisos)
+                                Llama(frm, "btnProducto_Click", frm, EventArgs.Empty)
+                            End Using
+                            Dim codigo As TextBox = CType(Campo(frm, "txtCodPrin"), TextBox)
+                            For Each cupon As String In {"924101", "924102", "924199"}
+                                codigo.Text = cupon
+                                Llama(frm, "txtCodPrin_KeyPress", codigo, New KeyPressEventArgs(ChrW(13)))
+                            Next
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                            Assert.Equal("El código que intenta introducir no existe!!!", CType(Campo(frm, "LblInfo"), Label).Text)
+                            Assert.Equal(2, CType(Campo(frm, "dgvAsignacion"), DataGridView).Rows.Count)
+                            Assert.Equal(186.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' (10 + 5.5) x 12
+                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                        End Sub)
+                End Sub)
+            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act FROM tblcapturaoper WHERE cupones IN (9241, 9242) ORDER BY cupones")
+            Assert.Equal({9241, 9242}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
+            Assert.Equal(9241, CInt(dt.Rows(0)("idoperador")))
+            Assert.Equal(2.5, CDbl(dt.Rows(1)("cost_act")))
+        Finally
+            BorraCuponesEscaneados()
+            If etiqueta Then Sql("DELETE FROM tblEtiqueta WHERE Id = 9241")
+            For Each tipo As Integer In agregados
+                Sql("DELETE FROM tblconfiguraciontk WHERE ident=9241 AND ctipodoc=@p0", tipo)
+            Next
+        End Try
     End Sub
 
-    ' Cupón productivo (FrmIng22): abre con el tipo del primer cupón de tblEtiqueta, F3 lista la orden
-    ' con su seguimiento, la elección llena producto y total, las piezas por bulto dan los bultos, y Guardar con otra contraseña no crea cupones.
+    Private Shared Sub BorraCuponesEscaneados()
+        Sql("DELETE FROM tblcapturaoper WHERE cupones IN (9241, 9242)")
+        Sql("DELETE FROM tblCupones WHERE Id IN (9241, 9242)")
+        Sql("DELETE FROM transacciodocto WHERE folio = 9241 AND concep = 'OP'")
+        Sql("DELETE FROM planea_produccion WHERE ident = 9241")
+        Sql("DELETE FROM tbloperarios WHERE idoperario = 9241")
+        Sql("DELETE FROM tblactividades WHERE idactivid = 9241")
+        Sql("DELETE FROM procesos WHERE id_pross = 9241")
+    End Sub
+
+    ' Cupón productivo (FrmIng22) desde el menú: abre con el tipo del primer cupón de tblEtiqueta; F3
+    ' no ofrece la orden liberada (seguimiento 21) y sí la que está en producción (22 en adelante); la
+    ' elección llena producto y total, las piezas por bulto dan los bultos, Guardar con otra contraseña
+    ' no crea cupones y con la del usuario crea uno por bulto y actividad y los lista sin avisos.
     <Fact>
     Public Sub CuponProductivoEligeLaOrdenYPideLaContrasena()
         AbreEmpresaDemo()
@@ -160,37 +201,48 @@ Public Class DestajoTests
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9321, 'P9321', 'PROCESO 9321')")
         Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9321, 'A9321', 'CORTE 9321', 2.5, 15, 1, 9321), (9322, 'A9322', 'COSTURA 9322', 3, 20, 1, 9321)")
         Sql("INSERT INTO tblasignacion (idasig, idactivida, secuencia, costo, idprodu01) VALUES (9321, 9321, 1, 2.5, 2), (9322, 9322, 2, 3, 2)")
-        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (9321, '', 'EN PRODUCCION 9321', '', 9321, 0)")
-        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9321, 9321, 'OP', '')")
+        Dim estados As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND ident IN (21, 22)").Rows.Count = 0
+        If estados Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (21, 'L', 'LIBERADA', '', 10, 0), (22, 'E', 'EN PRODUCCION', '', 10, 0)")
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (9321, 21, 'OP', '', 1)")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) " &
             "VALUES (9321, '0', 'MP001', 2, 1, 25, 25, 9321, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
-        Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9321, 1, 'CUPON PRODUCTIVO 9321', 'CP', 110, 51)")
+        If Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9321, 1, 'CUPON PRODUCTIVO 9321', 'CP', 110, 51)")
         Dim avisos As New List(Of String)
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New FrmIng22
-                frm.Show()
-                Assert.Equal("1", CType(Campo(frm, "lblIdTipoCupon"), Label).Text)
-                Using EligeEnBusqueda("9321A01->OP", avisos)
-                    Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
-                End Using
-                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-                Assert.Equal("9321", CType(Campo(frm, "TxtIdDocto"), TextBox).Text)
-                Assert.Equal("MP001", CType(Campo(frm, "TxtCodigoProducto"), TextBox).Text)
-                Assert.Equal("25", CType(Campo(frm, "TxtTotalProducir"), TextBox).Text)
-                CType(Campo(frm, "TxtPzaxBulto"), TextBox).Text = "10"
-                Llama(frm, "TxtPzaxBulto_KeyUp", frm, New KeyEventArgs(Keys.D0))
-                Assert.Equal("3", CType(Campo(frm, "txtTotalBultos"), TextBox).Text)
-                CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal("Proporcione la contraseña correcta", CType(Campo(frm, "LblInfo"), Label).Text.Trim)
-                Assert.Equal(0, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
-                ' Con la contraseña: un cupón por bulto (10, 10 y 5 piezas) y actividad, desde el folio de cupones de la configuración.
-                CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal(6, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
-            End Using
+            EnLaOpcion(Of FrmIng22)("M70004", avisos,
+                Sub(frm)
+                    Assert.Equal("1", CType(Campo(frm, "lblIdTipoCupon"), Label).Text)
+                    Using EligeEnBusqueda("9321A01->OP", avisos)
+                        Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.StartsWith("búsqueda sin 9321A01->OP", avisos.Single())
+                    avisos.Clear()
+                    Sql("UPDATE seguimiento SET estado = 22 WHERE cfolio = 9321")
+                    Using EligeEnBusqueda("9321A01->OP", avisos)
+                        Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                    Assert.Equal("9321", CType(Campo(frm, "TxtIdDocto"), TextBox).Text)
+                    Assert.Equal("MP001", CType(Campo(frm, "TxtCodigoProducto"), TextBox).Text)
+                    Assert.Equal("25", CType(Campo(frm, "TxtTotalProducir"), TextBox).Text)
+                    CType(Campo(frm, "TxtPzaxBulto"), TextBox).Text = "10"
+                    Llama(frm, "TxtPzaxBulto_KeyUp", frm, New KeyEventArgs(Keys.D0))
+                    Assert.Equal("3", CType(Campo(frm, "txtTotalBultos"), TextBox).Text)
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Assert.Equal("Proporcione la contraseña correcta", CType(Campo(frm, "LblInfo"), Label).Text.Trim)
+                    Assert.Equal(0, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
+                    ' Con la contraseña: un cupón por bulto (10, 10 y 5 piezas) y actividad, desde el folio de cupones de la configuración.
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                    Assert.Equal(6, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
+                    Assert.Equal(6, CType(Campo(frm, "DgvCupones"), DataGridView).Rows.Count)
+                End Sub)
         Finally
             BorraOrdenDeCupones()
+            If estados Then Sql("DELETE FROM tblconceptostk WHERE ctipodoc = 10 AND ident IN (21, 22)")
         End Try
     End Sub
 
@@ -199,7 +251,6 @@ Public Class DestajoTests
         Sql("DELETE FROM tblBitacora_Cupones WHERE id_doc = 9321")
         Sql("DELETE FROM planea_produccion WHERE ident = 9321")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9321")
-        Sql("DELETE FROM tblconceptostk WHERE ident = 9321")
         Sql("DELETE FROM tblasignacion WHERE idasig IN (9321, 9322)")
         Sql("DELETE FROM tblactividades WHERE idactivid IN (9321, 9322)")
         Sql("DELETE FROM procesos WHERE id_pross = 9321")
@@ -211,47 +262,65 @@ Public Class DestajoTests
     <Fact>
     Public Sub ClicEnLaEtiquetaDaColumnaYRenglonDeLaCelda()
         AbreEmpresaDemo()
-        Dim frm As New FrmEti01
-        frm.Show()
-        Dim tlp As TableLayoutPanel = CType(Campo(frm, "tlpPie"), TableLayoutPanel)
-        Dim anchos() As Integer = tlp.GetColumnWidths()
-        Dim altos() As Integer = tlp.GetRowHeights()
-        Dim dato As New Label With {.Text = "Producto"}
-        tlp.Controls.Add(dato, 1, 0)
-        Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, anchos(0) + 2, 2, 0))
-        Assert.Equal("1,0", CType(Campo(frm, "lblCoordenada"), Label).Text)
-        Assert.Equal("tlpPie", CType(Campo(frm, "lblControl"), Label).Text)
-        Assert.Equal("Producto", CType(Campo(frm, "lblSelect"), Label).Text)
-        Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, 2, altos(0) + 2, 0))
-        Assert.Equal("0,1", CType(Campo(frm, "lblCoordenada"), Label).Text)
-        Assert.Equal("", CType(Campo(frm, "lblSelect"), Label).Text)
+        Using frm As New FrmEti01   ' cerrada al final: la opción del menú abre otra
+            frm.Show()
+            Dim tlp As TableLayoutPanel = CType(Campo(frm, "tlpPie"), TableLayoutPanel)
+            Dim anchos() As Integer = tlp.GetColumnWidths()
+            Dim altos() As Integer = tlp.GetRowHeights()
+            Dim dato As New Label With {.Text = "Producto"}
+            tlp.Controls.Add(dato, 1, 0)
+            Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, anchos(0) + 2, 2, 0))
+            Assert.Equal("1,0", CType(Campo(frm, "lblCoordenada"), Label).Text)
+            Assert.Equal("tlpPie", CType(Campo(frm, "lblControl"), Label).Text)
+            Assert.Equal("Producto", CType(Campo(frm, "lblSelect"), Label).Text)
+            Llama(frm, "ObtieneCoordenada", tlp, New MouseEventArgs(MouseButtons.Left, 1, 2, altos(0) + 2, 0))
+            Assert.Equal("0,1", CType(Campo(frm, "lblCoordenada"), Label).Text)
+            Assert.Equal("", CType(Campo(frm, "lblSelect"), Label).Text)
+        End Using
     End Sub
 
 
-    ' Guardar la etiqueta del cupón productivo (Id 1) escribe los textos de la rejilla en Col1..Col11.
+    ' Configuración de etiqueta desde el menú: el cupón productivo (Id 1) carga su diseño con el pie
+    ' en la etiqueta, dos datos arrastrados de la lista caen en el encabezado y en el pie, y Guardar
+    ' los deja en Col1 y Col8 con el ancho.
     <Fact>
     Public Sub EtiquetaDelCuponProductivoSeGuarda()
         AbreEmpresaDemo()
-        Dim previa As DataTable = Sql("SELECT * FROM tblEtiqueta WHERE Id = 1")
-        If previa.Rows.Count = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (1, 'Cupón productivo 9840', 110, 51)")
+        Dim previas As DataTable = Sql("SELECT Id, Col1, Col8, Ancho, Alto FROM tblEtiqueta")
+        If previas.Select("Id = 1").Length = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (1, 'Cupón productivo 9840', 110, 51)")
+        Sql("UPDATE tblEtiqueta SET Col1 = NULL, Col8 = NULL WHERE Id = 1")   ' las dos celdas, vacías
         Dim avisos As New List(Of String)
         Try
-            Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmEti01
-                frm.Show()
-                Llama(frm, "tsmProductivo_Click", frm, EventArgs.Empty)
-                Assert.Equal("1", CType(Campo(frm, "lblTipo"), Label).Text)
-                CType(Campo(frm, "lblCol1"), Label).Text = "Orden de producción"
-                CType(Campo(frm, "lblCol8"), Label).Text = "Piezas"
-                CType(Campo(frm, "nudAncho"), NumericUpDown).Value = 120
-                Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-                Assert.Equal({"¿Deseas guardar los cambios relizados?"}, avisos)
-            End Using
+            EnLaOpcion(Of FrmEti01)("M70005", avisos,
+                Sub(frm)
+                    Llama(frm, "tsmProductivo_Click", frm, EventArgs.Empty)
+                    Assert.Equal("1", CType(Campo(frm, "lblTipo"), Label).Text)
+                    Dim pie As TableLayoutPanel = CType(Campo(frm, "tlpPie"), TableLayoutPanel)
+                    Assert.Same(pie, CType(Campo(frm, "tlpBase"), TableLayoutPanel).GetControlFromPosition(0, 1))
+                    ' Lo que entrega soltar un dato de la lista sobre la celda (columna, renglón) de la rejilla.
+                    Dim suelta = Sub(rejilla As String, columna As Integer, renglon As Integer, dato As String)
+                                     Dim tlp As TableLayoutPanel = CType(Campo(frm, rejilla), TableLayoutPanel)
+                                     Dim punto As Drawing.Point = tlp.PointToScreen(New Drawing.Point(tlp.GetColumnWidths().Take(columna).Sum() + 3, tlp.GetRowHeights().Take(renglon).Sum() + 3))
+                                     Llama(frm, rejilla & "_DragDrop", tlp, New DragEventArgs(New DataObject(DataFormats.Text, dato), 0, punto.X, punto.Y, DragDropEffects.Copy, DragDropEffects.Copy))
+                                 End Sub
+                    suelta("tlpEncabezado", 0, 0, "Orden de producción")
+                    suelta("tlpPie", 1, 0, "Piezas")
+                    CType(Campo(frm, "nudAncho"), NumericUpDown).Value = 120
+                    Using si As Timer = ContestaSi(avisos)
+                        Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.Equal("Piezas", pie.GetControlFromPosition(1, 0).Text)   ' vuelto a cargar de lo guardado
+                End Sub)
+            Assert.Equal({"¿Deseas guardar los cambios relizados?"}, avisos)
             Dim dt As DataTable = Sql("SELECT Col1, Col8, Ancho FROM tblEtiqueta WHERE Id = 1")
             Assert.Equal("Orden de producción", dt.Rows(0)("Col1").ToString)
             Assert.Equal("Piezas", dt.Rows(0)("Col8").ToString)
             Assert.Equal(120, CInt(dt.Rows(0)("Ancho")))
         Finally
-            If previa.Rows.Count = 0 Then Sql("DELETE FROM tblEtiqueta WHERE Id = 1")
+            If previas.Select("Id = 1").Length = 0 Then Sql("DELETE FROM tblEtiqueta WHERE Id = 1")
+            For Each r As DataRow In previas.Rows
+                Sql("UPDATE tblEtiqueta SET Col1=@p1, Col8=@p2, Ancho=@p3, Alto=@p4 WHERE Id=@p0", r("Id"), r("Col1"), r("Col8"), r("Ancho"), r("Alto"))
+            Next
         End Try
     End Sub
 

@@ -87,7 +87,8 @@ Public Class AlmacenTests
                 Dim dt = Sql("SELECT idprodh, idmulti FROM sustitucionmulti WHERE idprodp = @p0 ORDER BY idprodh", 1)
                 Assert.Equal({2D, 3D}, dt.Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray)
                 Assert.Equal(3, frm.DgvPedidos.Rows.Count)
-                Assert.Equal(dt.Rows(0)(1).ToString, frm.DgvPedidos.Item(3, 0).Value)
+                ' desplegar no ordena su consulta: el renglón de MP001 se busca por su código.
+                Assert.Equal(dt.Rows(0)(1).ToString, frm.DgvPedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001").Cells(3).Value)
                 frm.txtCodigoP.Text = ""
             End Sub)
             Assert.Empty(avisos)
@@ -184,7 +185,8 @@ Public Class AlmacenTests
     Public Sub SustitucionDeMezclasCambiaLaMezclaDeLaOrden()
         AbreEmpresaDemo()
         Dim avisos As New List(Of String)
-        Dim plan = Function() Sql("SELECT padre, codigo, idprodu01, seccion, unidad, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY ident").Rows.Cast(Of DataRow).
+        ' Los hijos de la mezcla entran en el orden (no fijo) de su consulta a estruc_producto: se leen por sección y código.
+        Dim plan = Function() Sql("SELECT padre, codigo, idprodu01, seccion, unidad, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY seccion, codigo").Rows.Cast(Of DataRow).
                        Select(Function(f) String.Join(" ", f.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), CStr(v).Trim)))).ToArray
         Dim sustituye = Sub(frm As COMERCIAL.FrmAmp03, codigo As String)
                             Dim sustituta = frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("codigoMzS").Value).Trim = codigo)
@@ -216,11 +218,11 @@ Public Class AlmacenTests
                 frm.txtCProduccion.Text = "9405OP01-000000001->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
                 sustituye(frm, "MZ9406")
-                Assert.Equal({"0 PT001 1 1 1 5", "PT001 MZ-9406 9406 4 2 5.25", "MZ-9406 MP001 2 3 2 3.15", "MZ-9406 MP002 3 3 2 2.1"}, plan())
+                Assert.Equal({"0 PT001 1 1 1 5", "MZ-9406 MP001 2 3 2 3.15", "MZ-9406 MP002 3 3 2 2.1", "PT001 MZ-9406 9406 4 2 5.25"}, plan())
                 sustituye(frm, "MZ9407")
             End Sub)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Assert.Equal({"0 PT001 1 1 1 5", "PT001 MZ-9407 9407 4 2 5.25", "MZ-9407 MP001 2 3 2 4.2", "MZ-9407 MP002 3 3 2 1.05"}, plan())
+            Assert.Equal({"0 PT001 1 1 1 5", "MZ-9407 MP001 2 3 2 4.2", "MZ-9407 MP002 3 3 2 1.05", "PT001 MZ-9407 9407 4 2 5.25"}, plan())
         Finally
             BorraOrdenMezcla()
         End Try

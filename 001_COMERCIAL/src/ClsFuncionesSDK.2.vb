@@ -681,7 +681,7 @@ Partial Public Class ClsFuncionesSDK
                             dt = 0
                             Dim st As String
                             If sSerie = 1 Then
-                                st = Trim(DgvMovimiento.Rows.Item(xr).Cells("Column13").Value)
+                                st = Trim(DgvMovimiento.Rows.Item(xr).Cells(If(bBanAuto = 0, "cseries", "CseriesAuto")).Value)
                             Else
                                 st = 0
                             End If

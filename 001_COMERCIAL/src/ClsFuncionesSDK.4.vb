@@ -22,7 +22,7 @@ Partial Public Class ClsFuncionesSDK
             For i = 0 To dgvMovimientos.RowCount - 1
                 existenciActual = 0
                 ExisteLote = dgvMovimientos.Item(2, i).Value
-                AcumuladoLotes = iclsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'", "S")
+                AcumuladoLotes = iclsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(4, i).Value & "'", "S")
                 If AcumuladoLotes <> "NULL" Then
                     If tipoMovimiento = "Entrada" Then
                         existenciActual = CDbl(AcumuladoLotes) + CDbl(dgvMovimientos.Item(3, i).Value)
@@ -32,7 +32,7 @@ Partial Public Class ClsFuncionesSDK
                     If sTipoSistema = "AdminPAQ" Then
                         iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada=" & fecha.ToString("{^yyyy/MM/dd}") & " WHERE Cidprodu01=" & dgvMovimientos.Item(4, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'")
                     Else
-                        iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada='" & fecha.ToString("yyyyMMdd") & "' WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'")
+                        iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada='" & fecha.ToString("yyyyMMdd") & "' WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(4, i).Value & "'")
                     End If
                 Else
                     If tipoMovimiento = "Entrada" Then
@@ -57,7 +57,7 @@ Partial Public Class ClsFuncionesSDK
                         If sTipoSistema = "AdminPAQ" Then
                             iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) value (" & dgvMovimientos.Item(3, i).Value & "," & CDbl(dgvMovimientos.Item(7, i).Value) & ",'" & dgvMovimientos.Item(2, i).Value & "'," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & TipoMov & ",0,0,0)")
                         Else
-                            iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) values (" & dgvMovimientos.Item(5, i).Value & "," & CDbl(dgvMovimientos.Item(3, i).Value) & ",'" & dgvMovimientos.Item(2, i).Value & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "'," & TipoMov & ",0,0,0)")
+                            iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) values (" & dgvMovimientos.Item(5, i).Value & "," & CDbl(dgvMovimientos.Item(3, i).Value) & ",'" & dgvMovimientos.Item(4, i).Value & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "'," & TipoMov & ",0," & dgvMovimientos.Item(6, i).Value & ",0)")
                         End If
                     End If
                 End If

@@ -164,9 +164,9 @@ Partial Class FrmAlm03
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMsg)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(2, 328)
+        Me.pnlMsg.Location = New System.Drawing.Point(2, 386)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(269, 57)
+        Me.pnlMsg.Size = New System.Drawing.Size(905, 57)
         Me.pnlMsg.TabIndex = 3
         '
         'picMsg
@@ -494,7 +494,7 @@ Partial Class FrmAlm03
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(913, 391)
+        Me.ClientSize = New System.Drawing.Size(913, 445)
         Me.Controls.Add(Me.dtpModif)
         Me.Controls.Add(Me.cmbTipo)
         Me.Controls.Add(Me.Label3)

@@ -290,8 +290,8 @@ Public Class FrmAlm03
                 pro = "1-" & pro.Trim
 
             ElseIf OdbConnection.tipoMovimiento = "EntradaMP" Or OdbConnection.tipoMovimiento = "salidaMP" Then
-                pro = item(1).ToString.Substring(item(6).ToString.LastIndexOf("-") + 1)
-                pro = item(8) & "-" & pro.Trim
+                pro = item(10).ToString.Substring(item(10).ToString.LastIndexOf("-") + 1)
+                pro = item(9) & "-" & pro.Trim
             End If
             DgvMovAlmacen("idplanea", ri).Value = pro
             DgvMovAlmacen("Cvalant", ri).Value = Trim(item(5))
@@ -355,6 +355,7 @@ Public Class FrmAlm03
             movimientoMP = existenciasProd
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            iclsLlenaControl.Mensaje(Me.LblInfo, Me.picMsg, ex.Message, 2)
         End Try
     End Function
 
@@ -385,6 +386,7 @@ Public Class FrmAlm03
             movimientoPT = existenciasAutorizadas
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            iclsLlenaControl.Mensaje(Me.LblInfo, Me.picMsg, ex.Message, 2)
         End Try
     End Function
 
@@ -453,9 +455,9 @@ Public Class FrmAlm03
 
                 End If
             ElseIf tipo = 5 Then
-                If seguimiento(3) = 1 Then
-                    iclsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & existenciasProd & " WHERE Ident =" & seguimiento(4))
-                    If iclsDevuelveDts.DevuelveValor("Estado", "planea_produccion", " WHERE Ident =" & seguimiento(5), "S").Trim = "1" Then
+                If seguimiento(0) = 1 Then
+                    iclsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & existenciasProd & " WHERE Ident =" & seguimiento(1))
+                    If iclsDevuelveDts.DevuelveValor("Estado", "planea_produccion", " WHERE Ident =" & seguimiento(1), "S").Trim = "1" Then
                         If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
                             iclsManttoTablas.operacion("UPDATE planea_produccion SET Estado=0,fcierre =CTOD('    /  /  ') WHERE Ident =" & seguimiento(2))
                         Else
@@ -508,14 +510,14 @@ Public Class FrmAlm03
                         ElseIf OdbConnection.tipoMovimiento = "salidaPT" Then
                             ValorPT = movimientoPT("S", i)
                             ValorMP = movimientoMP("S", i)
-                            If ValorPT > 0 Then modificacion(ValNue, ValorPT, ValorMP, 3, i, 1)
+                            If ValorPT > 0 Then modificacion(ValNue, ValorPT, ValorMP, 3, i, 2)
 
                         ElseIf OdbConnection.tipoMovimiento = "EntradaMP" Then
                             ValorMP = movimientoMP("E", i)
                             If ValorMP > 0 Then modificacion(ValNue, 0, ValorMP, 4, i, 2)
                         ElseIf OdbConnection.tipoMovimiento = "salidaMP" Then
                             ValorMP = movimientoMP("S", i)
-                            If ValorMP > 0 Then modificacion(ValNue, 0, ValorMP, 5, i, 1)
+                            If ValorMP > 0 Then modificacion(ValNue, 0, ValorMP, 5, i, 2)
                         End If
 
                     End If
@@ -624,8 +626,8 @@ Public Class FrmAlm03
             End If
 
         ElseIf OdbConnection.tipoMovimiento = "salidaMP" Then
-            If controles(3) = 1 Then
-                existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Salida_act", "planea_produccion", "WHERE Ident=" & controles(4), "S"))
+            If controles(0) = 1 Then
+                existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Salida_act", "planea_produccion", "WHERE Ident=" & controles(1), "S"))
             Else
                 existenciasProd = CDbl(iclsDevuelveDts.DevuelveValor("Salida_act", "planeaseries", "WHERE Ident=" & controles(2), "S"))
             End If

@@ -59,6 +59,9 @@ Partial Public Class FrmAlm05
                 Else
                     Me.txtConcepEnt.Text = iclsDevuelveDts.DevuelveValor("CNOMBRECONCEPTO", "admConceptos", "where CCODIGOCONCEPTO='" & sConceptoAlmacDestE.Substring(0, sConceptoAlmacDestE.IndexOf(",")) & "'", "S").Trim
                     Me.txtAlmEnt.Text = iclsDevuelveDts.DevuelveValor("CNOMBREALMACEN", "admAlmacenes", "where CCODIGOALMACEN='" & sConceptoAlmacDestE.Substring(sConceptoAlmacDestE.IndexOf(",") + 1) & "'", "S").Trim
+                    For Each almacen As DataRow In ClsFuncionesTK.ConsultaParametros("SELECT CIDALMACEN FROM admAlmacenes WHERE CCODIGOALMACEN = @p0", sConceptoAlmacDestE.Substring(sConceptoAlmacDestE.IndexOf(",") + 1)).Rows
+                        idAlmacenE = CInt(almacen(0))
+                    Next
                 End If
                 sCodConE = sConceptoAlmacDestE.Substring(0, sConceptoAlmacDestE.IndexOf(","))
                 sCodAlmE = sConceptoAlmacDestE.Substring(sConceptoAlmacDestE.IndexOf(",") + 1)

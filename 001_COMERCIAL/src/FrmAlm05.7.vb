@@ -116,11 +116,11 @@ Partial Public Class FrmAlm05
                                     strCodigopr = iclsDevuelveDts.DevuelveValor("CNOMBREPRODUCTO", "admProductos", "where CCODIGOPRODUCTO='" & idproducto2 & "'", "S").Trim
                                 End If
                                 If CDbl(dtsPrSal(i).Item(11)) <> 0 Then
-                                    DgvSalidas.Rows.Add(New Object() {idproducto2, strCodigopr, CDbl(dtsPrSal(i).Item(11)) * CDbl(dgvComponente.Item(8, index).Value), "", Me.CmbOrdPro.Text.Trim, dgvComponente.Item(4, index).Value, cveunid, codAlmEnt, dtsPrSal(i).Item(9), "N/A", "1", ""})
+                                    DgvSalidas.Rows.Add(New Object() {idproducto2, strCodigopr, CDbl(dtsPrSal(i).Item(11)) * CDbl(dgvComponente.Item(8, index).Value), "0-" & dtsPrSal(i).Item(9), Me.CmbOrdPro.Text.Trim, dgvComponente.Item(4, index).Value, cveunid, codAlmEnt, dtsPrSal(i).Item(9), "N/A", "1", ""})
                                 End If
                             Else
                                 If CDbl(dtsPrSal(i).Item(11)) <> 0 Then
-                                    DgvSalidas.Rows.Add(New Object() {dtsPrSal(i).Item(0).ToString.Trim, dtsPrSal(i).Item(1).ToString.Trim, CDbl(dtsPrSal(i).Item(11)) * CDbl(dgvComponente.Item(8, index).Value), "", Me.CmbOrdPro.Text.Trim, dgvComponente.Item(4, index).Value, cveunid, codAlmEnt, dtsPrSal(i).Item(9), "N/A", "1", ""})
+                                    DgvSalidas.Rows.Add(New Object() {dtsPrSal(i).Item(0).ToString.Trim, dtsPrSal(i).Item(1).ToString.Trim, CDbl(dtsPrSal(i).Item(11)) * CDbl(dgvComponente.Item(8, index).Value), "0-" & dtsPrSal(i).Item(9), Me.CmbOrdPro.Text.Trim, dgvComponente.Item(4, index).Value, cveunid, codAlmEnt, dtsPrSal(i).Item(9), "N/A", "1", ""})
                                 End If
                             End If
                             pgbSalidas.Value = ((i + 1) * 100) / dtsPrSal.Rows.Count
@@ -238,7 +238,7 @@ Partial Public Class FrmAlm05
 
                         cantidadVendida = dgvComponente.Item(8, index).Value
 
-                        DgvEntradas.Rows.Add(New Object() {dtSal(0).Item(0).ToString.Trim, dtSal(0).Item(1).ToString.Trim, codAlmEnt, cantidadVendida, Me.CmbOrdPro.Text, dtSal(0).Item(2), sIdAlmEnt, cveUniMed, cveunid, "", "1", dgvComponente.Item(1, index).Value, cntCostoEst, sSecProcSal, sPadrePlaneaProd})
+                        DgvEntradas.Rows.Add(New Object() {dtSal(0).Item(0).ToString.Trim, dtSal(0).Item(1).ToString.Trim, codAlmEnt, cantidadVendida, Me.CmbOrdPro.Text, dtSal(0).Item(2), sIdAlmEnt, cveUniMed, cveunid, "", "1", dgvComponente.Item(1, index).Value, cntCostoEst, sSecProcSal, sPadrePlaneaProd, "", Me.CmbOrdPro.Text})
 
                         pgbEntradas.Value = ((index + 1) * 100) / dgvComponente.RowCount
 

@@ -37,7 +37,7 @@ Partial Public Class FrmAlm05
 
             iclsFuncionesSDK.iniciaSDK()
 
-            lMov = iclsFuncionesSDK.documentoAltonivel(dFechas.ToString("MM/dd/yyyy"), sConcep, DgvSalidas, "PRODUCCION", 1, "(Ninguno)", "", 1, 1, 0, "", 0, 0, iIdMovto, 0, "", 0, 1, 0)
+            lMov = iclsFuncionesSDK.documentoAltonivel(dFechas.ToString("MM/dd/yyyy"), sConcep, DgvSalidas, "PRODUCCION", 1, "(Ninguno)", "", 1, 1, 0, "", 0, 1, iIdMovto, 0, "", 1, 1, 0)
 
             iclsFuncionesSDK.terminaSDK()
 

@@ -15,7 +15,7 @@ Partial Public Class FrmAlm05
             iIdOrden = iclsDevuelveDts.DevuelveValor("TOP 1 iddocto", "transacciodocto", "ORDER BY iddocto desc", "S").Trim()
 
             iclsFuncionesSDK.iniciaSDK()
-            iFolioDocto = iclsFuncionesSDK.documentoAltonivel(fechamovs.ToString("MM/dd/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 1, 0, "", 0, 0, iIdOrden, 1, "", 0, Tipo_Docto.Traslado, 1)
+            iFolioDocto = iclsFuncionesSDK.documentoAltonivel(fechamovs.ToString("MM/dd/yyyy"), CodConc, DgvEntradas, "Produccion", numalmacen, "(Ninguno)", "", 1, 1, 0, "", 0, 1, iIdOrden, 1, "", 1, Tipo_Docto.Traslado, 1)
 
             iclsFuncionesSDK.terminaSDK()
 

@@ -293,7 +293,7 @@ Public Class AlmacenTests
     End Sub
 
     ' Orden 9440 (folio vacío, "9440->OP"): producto terminado PT001 (5, proceso P94) y su materia
-    ' prima MP001 (2 por pieza); conceptos del usuario 9440: entrada 1 al almacén 2, salida 2 del 1.
+    ' prima MP001 (2 por pieza); conceptos del usuario 9440: entrada 1 al almacén 2, salida 3 del 1.
     Private Shared Sub SiembraOrdenAutomatica()
         BorraOrdenAutomatica()
         For Each renglon In {New Object() {"0", "PT001", 1, 1, 5, 1}, New Object() {"PT001", "MP001", 2, 3, 10, 2}}
@@ -301,7 +301,8 @@ Public Class AlmacenTests
                 "VALUES (9440, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', @p4, @p5, @p4, 'P94', @p1, 0, 0, 0, 0, 0, 0, 0, 0, 1)", renglon)
         Next
         Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P94', 'PROCESO 94', 3600, 0, 0, 0, 0, 0, 0, 1)")
-        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9440, '1,2', 1005), (9440, '2,1', 1006)")
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9440, '1,2', 1005), (9440, '3,1', 1006)")
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
         Sql("UPDATE tblconfiguraciontk SET valor=1 WHERE ident=42 AND ctipodoc=102")
     End Sub
 
@@ -314,7 +315,8 @@ Public Class AlmacenTests
 
 
     ' Trabajo: FrmAlm05 Movimientos en automático. Se elige la orden y Gen. Mov asienta en el SDK
-    ' el consumo de su materia prima y la entrega del producto terminado.
+    ' el consumo de su materia prima y la entrega del producto terminado; Modificación seguimiento
+    ' (FrmAlm03, desde el menú) cambia la entrega y la salida y elimina la salida.
     <Fact>
     Public Sub MovimientosEnAutomaticoAsientanConsumoYEntrega()
         AbreEmpresaDemo()
@@ -356,16 +358,48 @@ Public Class AlmacenTests
                 ' El recorte de memoria tras asentar (kernel32, malloc_trim en Mono) no deja aviso de error.
                 Assert.DoesNotContain(avisos, Function(a) a.Contains("SetProcessWorkingSetSize"))
                 ' Cada movimiento lleva la orden (CTEXTOEXTRA1), con la que Modificación seguimiento y las devoluciones lo encuentran.
-                Assert.Equal({"2|MP001|1|10|9440->OP", "1|PT001|2|5|9440->OP"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                Assert.Equal({"3|MP001|1|10|9440->OP", "1|PT001|2|5|9440->OP"}, movs.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
                 ' actualizaPlaneacion lleva la salida a la materia prima; la entrega, al producto terminado.
                 Dim plan = Sql("SELECT codigo, CAST(salida_act AS int), CAST(ent_prod AS int) FROM planea_produccion WHERE orden=9440 ORDER BY seccion")
                 Assert.Equal({"PT001|0|5", "MP001|10|10"}, plan.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                ' La entrega queda en el lote de la orden, en su almacén; la salida nombra su renglón del plan
+                ' (CTEXTOEXTRA2) y ambas su serie (CIMPORTEEXTRA3), con lo que Modificación seguimiento las cambia.
+                Dim folio = Function(concepto As Integer) CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0 AND CIDCONCEPTODOCUMENTO=@p1", ultimo, concepto)(0)(0)).Trim
+                Dim salidaMP = Function() CDbl(Sql("SELECT salida_act FROM planea_produccion WHERE orden=9440 AND codigo='MP001'")(0)(0))
+                avisos.Clear()
+                EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+                    Application.DoEvents()
+                    For Each paso In {New Object() {0, 1, "4.5"}, New Object() {3, 3, "9.5"}}
+                        frm.cmbTipo.SelectedIndex = CInt(paso(0))
+                        Using EligeEnBusqueda(CStr(paso(1)), avisos)
+                            Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                        End Using
+                        Using EligeEnBusqueda(folio(CInt(paso(1))), avisos)
+                            Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                        End Using
+                        Assert.True(frm.DgvMovAlmacen.RowCount = 1, String.Join(" | ", avisos))
+                        frm.DgvMovAlmacen.Rows(0).Cells("cant").Value = paso(2)
+                        Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                        Assert.True(frm.LblInfo.Text = "la operación se realizó de forma exitosa", frm.LblInfo.Text & " | " & String.Join(" | ", avisos))
+                    Next
+                    Assert.Equal(9.5, salidaMP())
+                    Assert.Equal(9.5, CDbl(Sql("SELECT CUNIDADES FROM admMovimientos WHERE CIDDOCUMENTO > @p0 AND CIDPRODUCTO=2", ultimo)(0)(0)))
+                    frm.DgvMovAlmacen.CurrentCell = frm.DgvMovAlmacen.Rows(0).Cells(0)
+                    Using ContestaSi(avisos)
+                        Llama(frm, "tsbEliminar_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.Equal(0, frm.DgvMovAlmacen.RowCount)
+                End Sub)
+                Assert.Equal({"Deseas eliminar la partida seleccionada"}, avisos.ToArray)
+                Assert.Equal({"PT001|4.5"}, Sql("SELECT P.CCODIGOPRODUCTO, M.CUNIDADES FROM admMovimientos M INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE M.CIDDOCUMENTO > @p0", ultimo).Rows.Cast(Of DataRow).Select(Function(f) CStr(f(0)).Trim & "|" & CDbl(f(1))).ToArray)
+                Assert.Equal(4.5, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote='9440->OP' AND Cidalmacen=2")(0)(0)))
             End Sub)
         Finally
             COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
             Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
-            Sql("DELETE FROM acumuladolotestk WHERE Cidprodu01=1 AND lote='2'")
+            Sql("DELETE FROM acumuladolotestk WHERE Cidprodu01=1 AND lote='9440->OP'")
             BorraOrdenAutomatica()
         End Try
     End Sub

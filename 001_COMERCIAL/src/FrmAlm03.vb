@@ -441,7 +441,7 @@ Public Class FrmAlm03
             seguimiento = Split(DgvMovAlmacen("idplanea", posAct).Value, "-")
 
             If tipo = 4 Then
-                iclsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & existenciasProd & " WHERE Ident =" & seguimiento(0))
+                iclsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & existenciasProd & " WHERE Ident =" & seguimiento(1))
                 If iclsDevuelveDts.DevuelveValor("Estado", "planea_produccion", " WHERE Ident =" & seguimiento(1), "S").Trim = "1" Then
                     If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
                         If OdbConnection.sTipoSistema = "AdminPAQ" = True Then

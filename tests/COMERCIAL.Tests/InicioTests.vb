@@ -90,7 +90,13 @@ Public Class InicioTests
             Assert.True(frm.IsDisposed)
         Finally
             avisoDeErrores.SetValue(Nothing, antes)
-            If habia Is Nothing Then tipos.DeleteSubKeyTree(".xlns\xl360sys") Else tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", tipo)
+            If habia Is Nothing Then
+                tipos.DeleteSubKeyTree(".xlns\xl360sys", False)
+            ElseIf tipo Is Nothing Then
+                tipos.CreateSubKey(".xlns\xl360sys").DeleteValue("tipoSys", False)
+            Else
+                tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", tipo)
+            End If
             OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
         End Try
     End Sub

@@ -577,11 +577,12 @@ Public Class ComprasEmbarquesTests
                 Assert.StartsWith("9821", movs.Rows(1)("lote").ToString)
                 Assert.Equal(46.0, CDbl(Sql("SELECT Cunidades FROM acumuladolotestk WHERE Cidprodu01=1 AND lote LIKE '9821%'").Rows(0)(0)))
 
-                ' La hoja guardada se vuelve a ver (Ver embarques) con sus dos partidas.
+                ' La hoja guardada se vuelve a ver (Ver embarques) con sus dos partidas; su consulta no
+                ' tiene ORDER BY (siguen el orden físico de mov_embarque): se comparan por código.
                 hoja.txtFolio.Text = folio
                 Llama(hoja, "despliega")
                 Assert.Empty(avisos)
-                Assert.Equal({"PT001", "MP002"}, embarque.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Cproducto").Value)).ToArray())
+                Assert.Equal({"MP002", "PT001"}, embarque.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Cproducto").Value)).OrderBy(Function(c) c).ToArray())
 
                 ' Eliminar borra la hoja y devuelve lo embarcado a los lotes.
                 Using si As Timer = ContestaSi(avisos)

@@ -127,17 +127,28 @@ Public Class InicioTests
     ' (lo que FrmGen08 guarda tal como abre), incluidas las tres filas de correo que FrmCng01 lee por posición.
     <Fact>
     Public Sub UnaEmpresaNuevaTraeLaConfiguracionPorOmision()
+        ComoEmpresaNueva(Sub()
+                             Sql("DELETE FROM tblconfiguraciontk WHERE (ident=44 AND ctipodoc=102) OR (ident=24 AND ctipodoc=110)")
+                             Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=5000")
+                         End Sub,
+                         Sub()
+                             Dim dts As New CLSdevuelveDts
+                             Assert.False(CBool(dts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ident=44 AND ctipodoc=102", "S").Trim))
+                             Assert.NotEqual(0, CInt(dts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=110 and ident=24", "I")))
+                             Assert.Equal(3, Sql("SELECT clave FROM tblconceptostk WHERE ident=1 AND ctipodoc=5000").Rows.Count)
+                         End Sub)
+    End Sub
+
+    ' La empresa demo como nueva: versión 0, sin las filas que borra; verifica_datos aplica tblActualiza y
+    ' revisa lo comprueba. Al final la versión vuelve a la de antes.
+    Private Shared Sub ComoEmpresaNueva(borra As Action, revisa As Action)
         AbreEmpresaDemo()
         Dim version As Object = Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=666").Rows(0)(0)
         Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ctipodoc=666")
-        Sql("DELETE FROM tblconfiguraciontk WHERE (ident=44 AND ctipodoc=102) OR (ident=24 AND ctipodoc=110)")
-        Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=5000")
+        borra()
         Try
             Call New ClsGeneraTablas().verifica_datos("General")
-            Dim dts As New CLSdevuelveDts
-            Assert.False(CBool(dts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ident=44 AND ctipodoc=102", "S").Trim))
-            Assert.NotEqual(0, CInt(dts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=110 and ident=24", "I")))
-            Assert.Equal(3, Sql("SELECT clave FROM tblconceptostk WHERE ident=1 AND ctipodoc=5000").Rows.Count)
+            revisa()
         Finally
             Sql("UPDATE tblconfiguraciontk SET valor=@p0 WHERE ctipodoc=666", version)
         End Try
@@ -148,20 +159,16 @@ Public Class InicioTests
     ' tblEtiqueta; y su creación de tablas deja la tabla tkscaract_valor que Saldo Cero vacía.
     <Fact>
     Public Sub UnaEmpresaNuevaTraeLosCatalogosQueNingunaPantallaEscribe()
-        AbreEmpresaDemo()
-        Dim version As Object = Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=666").Rows(0)(0)
-        Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ctipodoc=666")
-        Sql("DELETE FROM tblconceptostk WHERE (ident=1 AND ctipodoc=30) OR (ident=16 AND ctipodoc=10)")
-        Sql("DELETE FROM tblEtiqueta WHERE id=2")
-        Try
-            Call New ClsGeneraTablas().verifica_datos("General")
-            Assert.Equal("ACTIVO", Sql("SELECT descrip FROM tblconceptostk WHERE ident=1 AND ctipodoc=30").Rows(0)(0).ToString.Trim)
-            Assert.Equal("Tesoreria", Sql("SELECT depto FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", "LIBERADO CRÉDITO").Rows(0)(0).ToString.Trim)
-            Assert.Equal("Cupón improductivo", Sql("SELECT descrip FROM tblEtiqueta WHERE id=2 AND tipo=2").Rows(0)(0).ToString.Trim)
-            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tkscaract_valor").Rows(0)(0)))
-        Finally
-            Sql("UPDATE tblconfiguraciontk SET valor=@p0 WHERE ctipodoc=666", version)
-        End Try
+        ComoEmpresaNueva(Sub()
+                             Sql("DELETE FROM tblconceptostk WHERE (ident=1 AND ctipodoc=30) OR (ident=16 AND ctipodoc=10)")
+                             Sql("DELETE FROM tblEtiqueta WHERE id=2")
+                         End Sub,
+                         Sub()
+                             Assert.Equal("ACTIVO", Sql("SELECT descrip FROM tblconceptostk WHERE ident=1 AND ctipodoc=30").Rows(0)(0).ToString.Trim)
+                             Assert.Equal("Tesoreria", Sql("SELECT depto FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", "LIBERADO CRÉDITO").Rows(0)(0).ToString.Trim)
+                             Assert.Equal("Cupón improductivo", Sql("SELECT descrip FROM tblEtiqueta WHERE id=2 AND tipo=2").Rows(0)(0).ToString.Trim)
+                             Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM tkscaract_valor").Rows(0)(0)))
+                         End Sub)
     End Sub
 
     ' Mensaje muestra el texto también con los tipos fuera de 0 a 3 que le pasan sus llamadores (4, 48, 64, 109…).

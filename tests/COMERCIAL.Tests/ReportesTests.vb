@@ -106,6 +106,16 @@ Public Class ReportesTests
     End Sub
 
     ' Los libros que el sustituto de Excel dejó en la carpeta temporal (Visible = True) desde el inicio.
+    ' Por rango de folios, de la orden 9564 a la de folio con letras (9565-P01-000000001), como el usuario.
+    Private Shared Sub EligeLasDosOrdenesPorFolio(frm As Form)
+        Dim folio As RadioButton = CType(Campo(frm, "rdbFolio"), RadioButton)
+        folio.Checked = True
+        Llama(frm, "rdbFolio_Click", folio, EventArgs.Empty)
+        Dim ini As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), fin As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
+        ini.SelectedIndex = ini.FindStringExact("9564->OP")
+        fin.SelectedIndex = fin.FindStringExact("9565-P01-000000001->OP")
+    End Sub
+
     Private Shared Function LibrosDesde(inicio As Date) As List(Of ClosedXML.Excel.XLWorkbook)
         Return IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) IO.File.GetLastWriteTime(f) >= inicio).
             Select(Function(f) New ClosedXML.Excel.XLWorkbook(f)).ToList()
@@ -155,12 +165,7 @@ Public Class ReportesTests
         Dim inicio As Date = Now.AddSeconds(-1)
         Try
             EnLaOpcion(Of FrmRptIng21)("M75007", avisos, Sub(frm)
-                Dim folio As RadioButton = CType(Campo(frm, "rdbFolio"), RadioButton)
-                folio.Checked = True
-                Llama(frm, "rdbFolio_Click", folio, EventArgs.Empty)
-                Dim ini As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), fin As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
-                ini.SelectedIndex = ini.FindStringExact("9564->OP")
-                fin.SelectedIndex = fin.FindStringExact("9565-P01-000000001->OP")
+                EligeLasDosOrdenesPorFolio(frm)
                 Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
             End Sub)
             Assert.Empty(avisos)
@@ -185,12 +190,7 @@ Public Class ReportesTests
         Try
             Using t As Timer = CierraAvisos(avisos), frm As New FrmRptPnl01
                 frm.Show()
-                Dim folio As RadioButton = CType(Campo(frm, "rdbFolio"), RadioButton)
-                folio.Checked = True
-                Llama(frm, "rdbFolio_Click", folio, EventArgs.Empty)
-                Dim ini As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), fin As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
-                ini.SelectedIndex = ini.FindStringExact("9564->OP")
-                fin.SelectedIndex = fin.FindStringExact("9565-P01-000000001->OP")
+                EligeLasDosOrdenesPorFolio(frm)
                 Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
                 frm.Hide()
                 Assert.Empty(avisos)

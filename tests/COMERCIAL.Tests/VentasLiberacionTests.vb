@@ -50,6 +50,24 @@ Public Class VentasLiberacionTests
         Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
     End Sub
 
+    ' Abre el pedido de dos partidas y libera con el botón dado: con la contraseña equivocada no escribe
+    ' seguimiento ni envía correo; luego con la buena. El usuario pasa a la contraseña (el LostFocus del
+    ' folio vuelve a cargar el pedido).
+    Private Shared Sub LiberaConContrasena(frm As FrmVts01, folio As Integer, boton As String, buzon As BuzonSmtp)
+        AbreConPedido(frm, folio.ToString)
+        Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+        Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+        pwd.Focus()
+        Pausa(0.3)
+        pwd.Text = "otra"
+        Llama(frm, boton, frm, EventArgs.Empty)
+        Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", folio).Rows)
+        Assert.False(buzon.Recibido)
+        pwd.Text = "admin"
+        Llama(frm, boton, frm, EventArgs.Empty)
+        Pausa(0.5)
+    End Sub
+
     Private Shared Sub SiembraEstado(ident As Integer, clave As String, ctipodoc As Integer)
         Sql("DELETE FROM tblconceptostk WHERE ident=@p0 AND ctipodoc=@p1", ident, ctipodoc)
         Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc) VALUES (@p0, @p1, @p1, 'Tesoreria', @p2)", ident, clave, ctipodoc)
@@ -465,18 +483,7 @@ Public Class VentasLiberacionTests
         Try
             EnCulturaMx(Sub()
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
-                    AbreConPedido(frm, "9390")
-                    Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
-                    ' el usuario pasa a la contraseña (el LostFocus del folio vuelve a cargar el pedido)
-                    CType(Campo(frm, "txtPwd"), TextBox).Focus()
-                    Pausa(0.3)
-                    CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
-                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-                    Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9390).Rows)
-                    Assert.False(buzon.Recibido)
-                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
-                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-                    Pausa(0.5)
+                    LiberaConContrasena(frm, 9390, "TstEmbarque_Click", buzon)
                     Assert.Equal(Sql("SELECT clave FROM tblconceptostk WHERE ident=14 AND ctipodoc=10").Rows(0)(0).ToString.Trim, CType(Campo(frm, "LblEdo"), Label).Text)
                 End Sub)
             End Sub)
@@ -507,17 +514,7 @@ Public Class VentasLiberacionTests
         Try
             EnCulturaMx(Sub()
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
-                    AbreConPedido(frm, "9392")
-                    Assert.Equal(2, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
-                    CType(Campo(frm, "txtPwd"), TextBox).Focus()
-                    Pausa(0.3)
-                    CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
-                    Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
-                    Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)
-                    Assert.False(buzon.Recibido)
-                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
-                    Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
-                    Pausa(0.5)
+                    LiberaConContrasena(frm, 9392, "tstLibera_Click", buzon)
                 End Sub)
             End Sub)
             Dim aviso As String = Assert.Single(avisos, Function(a) a.StartsWith("El pedido: 9392 se envio al area"))

@@ -104,13 +104,19 @@ namespace HostSdk
                 id = SiguienteId("admDocumentos", "CIDDOCUMENTO");
                 datos["CIDDOCUMENTO"] = id;
                 Inserta("admDocumentos", datos);
-                Ejecuta("UPDATE admConceptos SET CNOFOLIO = @p0 WHERE CIDCONCEPTODOCUMENTO = @p1 AND CNOFOLIO < @p0", folio, c[0]);
-                Ejecuta("UPDATE admDocumentosModelo SET CNOFOLIO = @p0 WHERE CIDDOCUMENTODE = @p1 AND CNOFOLIO < @p0", folio, c[1]);
+                UltimoFolio(c, folio);
                 idDocumento = id; idMovimiento = 0;
                 return 0;
             });
             if (r == 0) aIdDocumento = id;
             return r;
+        }
+
+        /// <summary>The concept's and its document model's last folio move up to the one just used.</summary>
+        static void UltimoFolio(object[] concepto, double folio)
+        {
+            Ejecuta("UPDATE admConceptos SET CNOFOLIO = @p0 WHERE CIDCONCEPTODOCUMENTO = @p1 AND CNOFOLIO < @p0", folio, concepto[0]);
+            Ejecuta("UPDATE admDocumentosModelo SET CNOFOLIO = @p0 WHERE CIDDOCUMENTODE = @p1 AND CNOFOLIO < @p0", folio, concepto[1]);
         }
 
         static int Cliente(string codigo, Dictionary<string, object> datos)
@@ -267,8 +273,7 @@ namespace HostSdk
                 int id = SiguienteId("admDocumentos", "CIDDOCUMENTO");
                 datos["CIDDOCUMENTO"] = id;
                 Inserta("admDocumentos", datos);
-                Ejecuta("UPDATE admConceptos SET CNOFOLIO = @p0 WHERE CIDCONCEPTODOCUMENTO = @p1 AND CNOFOLIO < @p0", folio, c[0]);
-                Ejecuta("UPDATE admDocumentosModelo SET CNOFOLIO = @p0 WHERE CIDDOCUMENTODE = @p1 AND CNOFOLIO < @p0", folio, c[1]);
+                UltimoFolio(c, folio);
                 idDocumento = id; datosDoc = null;
                 return 0;
             });

@@ -375,7 +375,9 @@ namespace HostSdk
         /// </summary>
         static void Existencia(int idMov, int signo)
         {
-            var m = Fila("SELECT CIDPRODUCTO, CIDALMACEN, CUNIDADES, CAFECTAEXISTENCIA, CFECHA FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", idMov);
+            // A cancelled document's stock was already taken back when it was cancelled.
+            var m = Fila("SELECT M.CIDPRODUCTO, M.CIDALMACEN, M.CUNIDADES, M.CAFECTAEXISTENCIA, M.CFECHA FROM admMovimientos M " +
+                         "LEFT JOIN admDocumentos D ON D.CIDDOCUMENTO = M.CIDDOCUMENTO WHERE M.CIDMOVIMIENTO = @p0 AND COALESCE(D.CCANCELADO, 0) = 0", idMov);
             if (m == null || m[3] == null || m[4] == null) return;
             int afecta = (int)Numero(m[3]);
             if (afecta != 1 && afecta != 2) return;

@@ -73,7 +73,7 @@ Partial Public Class FRMPLN04
         AgrupaPedidos = 1
         If CodStock <> "NULL" And CodStock <> "" Then
             If isNewPedido Then
-                iCLSDocumento = New CLSDocumento("2", Date.Now, CodStock, 1, "", "", 1)
+                iCLSDocumento = New CLSDocumento("2", dtpFechaEnt.Value, CodStock, 1, "", "", 1)
                 For Each row As DataGridViewRow In dgvDetallesNP.Rows
                     iCLSDocumento.addDetail(row.Cells("Codigo1").Value.ToString, "(Ninguno)", 1, CDbl(row.Cells("Unidades").Value.ToString), row.Cells("Fecha").Value.ToString)
                 Next

@@ -153,6 +153,7 @@ Partial Public Class FrmEmb01
             txtFormEmp2.Text = ""
             txtPzaEmp2.Text = ""
             txtObserv2.Text = ""
+            txtInstruccion.Text = ""
             chkMaquila.Checked = False
 
 

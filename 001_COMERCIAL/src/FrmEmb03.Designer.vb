@@ -295,7 +295,7 @@ Partial Class FrmEmb03
         Me.Panel8.BackgroundImage = CType(resources.GetObject("Panel8.BackgroundImage"), System.Drawing.Image)
         Me.Panel8.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel8.Controls.Add(Me.Label1)
-        Me.Panel8.Location = New System.Drawing.Point(136, 31)
+        Me.Panel8.Location = New System.Drawing.Point(136, 24)
         Me.Panel8.Name = "Panel8"
         Me.Panel8.Size = New System.Drawing.Size(217, 23)
         Me.Panel8.TabIndex = 23

@@ -241,10 +241,10 @@ Public Class FrmGen28
                 ' then throws, and the rows added so far remain.
                 porcentaje = Math.Round(dtComp(i)("entregas").ToString.Trim * 100 / dtComp(i)("cantidad").ToString.Trim, 2)
                 Dim codprod = dtComp(i)("CCODIGOPRODUCTO").ToString.Trim
-                ' The avance text reads like "75% de 60". The last argument reads like "45.000 /
+                ' The avance text reads like "75% de 60.00" (the company's unit decimals). The last argument reads like "45.000 /
                 ' 60.0": the planned quantity has one decimal, no group separator and parentheses
                 ' for negatives.
-                Me.DtsReportes.Data.AddDataRow(dtComp(i)("ordprod"), codprod, dtComp(i)("CNOMBREPRODUCTO"), dtComp(i)("proceso"), CInt(porcentaje) & "% de " & CInt(dtComp(i)("cantidad")), porcentaje, dtComp(i)("sufijo"), dtComp(i)(7), FormatNumber(dtComp(i)("entregas"), 3) & " / " & FormatNumber(dtComp(i)("cantidad"), 1, TriState.False, TriState.True, TriState.False))
+                Me.DtsReportes.Data.AddDataRow(dtComp(i)("ordprod"), codprod, dtComp(i)("CNOMBREPRODUCTO"), dtComp(i)("proceso"), CInt(porcentaje) & "% de " & FormatNumber(dtComp(i)("cantidad"), OdbConnection.iDecimalesUnidades), porcentaje, dtComp(i)("sufijo"), dtComp(i)(7), FormatNumber(dtComp(i)("entregas"), 3) & " / " & FormatNumber(dtComp(i)("cantidad"), 1, TriState.False, TriState.True, TriState.False))
             Next
             dgvOrdProd.Refresh()
             dgvOrdProd.PerformLayout()

@@ -377,7 +377,7 @@ Public Class FrmUti01
                 If txtOrdInicio.Text = "" Then
                     dtConsulta = iCLSdevuelveDts.DevuelveDTS("orden codigo,CASE WHEN (seriedoc='' or seriedoc is NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END descripcion,ident identificador", "planea_produccion", "where padre='0' and bcierrecos=0 and bactiva=0 order by orden,folio", 0).Tables(0)
                 Else
-                    dtConsulta = iCLSdevuelveDts.DevuelveDTS("orden codigo,CASE WHEN (seriedoc='' or seriedoc is NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END descripcion,ident identificador", "planea_produccion", "where padre='0' and bcierrecos=0 and bactiva=0 and orden >=" & iOrdFinal & " order by orden,folio", 0).Tables(0)
+                    dtConsulta = iCLSdevuelveDts.DevuelveDTS("orden codigo,CASE WHEN (seriedoc='' or seriedoc is NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END descripcion,ident identificador", "planea_produccion", "where padre='0' and bcierrecos=0 and bactiva=0 and orden >=" & iOrdInicio & " order by orden,folio", 0).Tables(0)
                 End If
             Else
                 OdbConnection.GCampo1 = "ProductKey"

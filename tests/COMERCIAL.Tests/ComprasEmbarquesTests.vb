@@ -27,6 +27,9 @@ Public Class ComprasEmbarquesTests
             EnLaOpcion(Of FrmEmb03)("M45002", avisos,
                 Sub(frm)
                     Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    ' la caja del Id. Transporte (su marco Panel3) no queda bajo el panel "Transportes"
+                    Dim caja As Control = CType(Campo(frm, "Panel3"), Control)
+                    Assert.Same(caja, caja.Parent.GetChildAtPoint(New Drawing.Point(caja.Left + 2, caja.Top + 1)))
                     CType(Campo(frm, "txtIdTrans"), TextBox).Text = "9131"
                     CType(Campo(frm, "txtTrans"), TextBox).Text = "Camión prueba"
                     CType(Campo(frm, "txtPlacas"), TextBox).Text = "ABC-123"
@@ -568,9 +571,11 @@ Public Class ComprasEmbarquesTests
 
                 Dim folio As String = hoja.txtFolio.Text
                 hoja.TxtCodUni.Text = "9821" : hoja.txtNomUni.Text = "Camioneta 9821" : hoja.TxtElabora.Text = "Eva"
+                hoja.txtInstruccion.Text = "Andén 9821"
                 Llama(hoja, "tstaceptar_Click", hoja, EventArgs.Empty)
                 Assert.Empty(avisos)
-                Assert.Equal(1, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0 AND Unidad=@p1", CLng(folio), 9821).Rows.Count)
+                Assert.Equal(1, Sql("SELECT Folio FROM doc_embarque WHERE Folio=@p0 AND Unidad=@p1 AND Instruccio=@p2", CLng(folio), 9821, "Andén 9821").Rows.Count)
+                Assert.Equal("", hoja.txtInstruccion.Text)   ' la hoja nueva que sigue no trae las instrucciones de ésta
                 Dim movs As DataTable = Sql("SELECT cidprodu01, cantidad, lote, cidalmacen FROM mov_embarque WHERE folio=@p0 AND pedido=@p1 ORDER BY cidprodu01", CLng(folio), 9821)
                 Assert.Equal(2, movs.Rows.Count)
                 Assert.Equal({4.0, 6.0}, {CDbl(movs.Rows(0)("cantidad")), CDbl(movs.Rows(1)("cantidad"))})

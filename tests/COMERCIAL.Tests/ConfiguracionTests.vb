@@ -482,7 +482,8 @@ Public Class ConfiguracionTests
         BorraMaquinas()
     End Sub
 
-    ' Validación de movimientos (FrmUti01, por orden): sobre el rango 9701..9702, las etapas MA-3 de
+    ' Validación de movimientos (FrmUti01, por orden): el rango 9701..9702 escogido con las búsquedas
+    ' F3 (la de Desde, vuelta a abrir después de escoger Hasta, aún ofrece 9701); las etapas MA-3 de
     ' órdenes sin entradas de producción se borran; la orden fuera del rango (9703) queda.
     <Fact>
     Public Sub ValidacionDeMovimientosDeFrmUti01RecorreElRangoDeOrdenes()
@@ -498,8 +499,14 @@ Public Class ConfiguracionTests
         Dim frm As New FrmUti01
         Try
             frm.Show()
-            CType(Campo(frm, "txtOrdInicio"), TextBox).Text = "9701->OP"
-            CType(Campo(frm, "txtOrdFin"), TextBox).Text = "9702->OP"
+            CType(Campo(frm, "txtOrdInicio"), TextBox).Text = ""   ' la carga propone la primera y la última orden
+            CType(Campo(frm, "txtOrdFin"), TextBox).Text = ""
+            For Each paso In {({"9701", "CmdF3M_Click"}), ({"9702", "Button1_Click"}), ({"9701", "CmdF3M_Click"})}
+                Using EligeEnBusqueda(paso(0), avisos)
+                    Llama(frm, paso(1), frm, EventArgs.Empty)
+                End Using
+            Next
+            Assert.Equal({"9701->OP", "9702->OP"}, {CType(Campo(frm, "txtOrdInicio"), TextBox).Text, CType(Campo(frm, "txtOrdFin"), TextBox).Text})
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
             Pausa(0.5)
             Assert.Equal({"9703"}, Sql("SELECT orden FROM planea_produccion WHERE proceso = 'MA-3' AND orden IN (9701, 9702, 9703)").Rows.Cast(Of DataRow).Select(Function(r) CStr(CInt(r(0)))).ToArray())

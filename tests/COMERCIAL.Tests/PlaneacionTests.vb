@@ -148,11 +148,13 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: avance de órdenes de producción (FrmGen28), Buscar y Aceptar con selección libre:
-    ' 2 entregadas de 5 dan 40 %.
+    ' 320.3 entregadas de 800.75 dan 40 %, con la cantidad en los decimales de la empresa.
     <Fact>
     Public Sub AvanceDeOrdenMuestraElPorcentajeEntregado()
         AbreEmpresaDemo()
         Dim ident As Integer = SiembraOrden(9104)
+        Sql("UPDATE planea_produccion SET cantidad=800.75, ent_prod=320.3 WHERE ident=@p0", ident)
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Sql("DELETE FROM procesos WHERE clave=@p0", "PLN28")
         Sql("INSERT INTO procesos (clave, nombre) VALUES (@p0, 'Ensamble')", "PLN28")
         Sql("UPDATE planea_produccion SET proceso=@p0 WHERE ident=@p1", "PLN28", ident)
@@ -169,7 +171,7 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             Dim datos As DataTable = CType(Campo(frm, "DtsReportes"), DataSet).Tables("Data")
             Dim renglon As DataRow = datos.Rows.Cast(Of DataRow).Single()
-            Assert.Equal({"9104->OP", "PT001", "40% de 5", "ABIERTA/ACTIVA"}, {renglon("ordpro"), renglon("codigo"), renglon("avance"), renglon("estatus")})
+            Assert.Equal({"9104->OP", "PT001", "40% de 800.75", "ABIERTA/ACTIVA"}, {renglon("ordpro"), renglon("codigo"), renglon("avance"), renglon("estatus")})
         End Using
                     End Sub)
         Sql("DELETE FROM procesos WHERE clave=@p0", "PLN28")
@@ -367,6 +369,7 @@ Public Class PlaneacionTests
             Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker)
             Espera(Function() Not bw.IsBusy AndAlso CType(Campo(frm, "dttDatos"), DataTable).Rows.Count > 0)
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value = Date.Today.AddDays(9)   ' F. de Entrega
             Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
             For Each folio As String In {"9630", "9631"}
                 Dim fila As DataGridViewRow = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio)
@@ -404,6 +407,7 @@ Public Class PlaneacionTests
         Assert.Equal({1D, 7.75D}, {CDec(movimiento(0)), CDec(movimiento(1))})
         Assert.Equal(fecha, CDate(movimiento(2)))
         Dim folioAgrupado As Object = Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", destino)(0)(0)
+        Assert.Equal(Date.Today.AddDays(9), CDate(Sql("SELECT CFECHAENTREGARECEPCION FROM admDocumentos WHERE CIDDOCUMENTO=@p0", destino)(0)(0)))
         Assert.Equal(1, Sql("SELECT cfolio FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado).Rows.Count)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND estado=20", folioAgrupado)
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", destino)

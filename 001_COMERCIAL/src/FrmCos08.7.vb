@@ -183,19 +183,14 @@ Partial Public Class FrmCos08
 
     ''' <summary>
     ''' Removes the apportionment for the folio in txtFolio and restores each product's entry cost.
-    ''' The local rows and the CT transactions are deleted before the loop, so the loop works only
-    ''' from the rows already loaded in dgvConsulta. If the loop exits early, those deletions have
-    ''' already happened.
+    ''' The local rows and the CT transactions are deleted after the loop, so an early exit leaves
+    ''' them in place.
     ''' </summary>
     Private Sub eliminaProrrateo()
         Dim aux As Long
         ' Val stops at the first non-numeric character and CLng drops leading zeros, e.g. "00125"
         ' gives "125" and "12abc" gives "12". The result is concatenated into the SQL as a number.
         Dim folio As String = CStr(CLng(Val(txtFolio.Text)))
-        iClsManttoTablas.operacion("DELETE FROM tblprorrateoop where folio=" & folio)
-
-        iClsManttoTablas.operacion("delete transacciomovi from transacciomovi TM inner join transacciodocto TD on TM.iddocto=TD.iddocto where TD.folio=" & folio & " and concep='CT'")
-        iClsManttoTablas.operacion(" delete from transacciodocto where folio=" & folio & " and concep='CT'")
 
         For i As Integer = 0 To dgvConsulta.Rows.Count - 1
             Dim dtsProdMov As DataTable
@@ -204,15 +199,15 @@ Partial Public Class FrmCos08
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
 
-                ' Finds the movement whose extra text equals the row's folio (column 0) with the
+                ' Finds the movement whose extra text equals the row's order (column 1) with the
                 ' row's product code (column 2). Quotes are doubled for the SQL literal. Only row
                 ' 0 of the result is used, and an empty result makes that indexing throw.
-                dtsProdMov = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,M08.CIDDOCUM01", "mgw10010 M10 inner join mgw10005 M05 on M10.CIDPRODU01=M05.CIDPRODU01 inner join mgw10008 M08 on M10.CIDDOCUM01=M08.CIDDOCUM01", "where M10.CTEXTOEX01='" & Replace(Convert.ToString(dgvConsulta(0, i).Value), "'", "''") & "' and CCODIGOP01='" & Replace(Convert.ToString(dgvConsulta(2, i).Value), "'", "''") & "'", 0).Tables(0)
+                dtsProdMov = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,M08.CIDDOCUM01", "mgw10010 M10 inner join mgw10005 M05 on M10.CIDPRODU01=M05.CIDPRODU01 inner join mgw10008 M08 on M10.CIDDOCUM01=M08.CIDDOCUM01", "where M10.CTEXTOEX01='" & Replace(Convert.ToString(dgvConsulta(1, i).Value), "'", "''") & "' and CCODIGOP01='" & Replace(Convert.ToString(dgvConsulta(2, i).Value), "'", "''") & "'", 0).Tables(0)
                 ' The document's printed flag is cleared before the SDK changes the entry cost. It
                 ' is set back to 1 only after a successful call, so an SDK error leaves it at 0.
                 iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=0 WHERE ciddocum01=" & dtsProdMov(0)(1))
             Else
-                dtsProdMov = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,M08.CIDDOCUMENTO", "admMovimientos M10 inner join admProductos M05 on M10.CIDPRODUCTO=M05.CIDPRODUCTO inner join admDocumentos M08 on M10.CIDDOCUMENTO=M08.CIDDOCUMENTO", "where M10.CTEXTOEXTRA1='" & Replace(Convert.ToString(dgvConsulta(0, i).Value), "'", "''") & "' and CCODIGOPRODUCTO='" & Replace(Convert.ToString(dgvConsulta(2, i).Value), "'", "''") & "'", 0).Tables(0)
+                dtsProdMov = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,M08.CIDDOCUMENTO", "admMovimientos M10 inner join admProductos M05 on M10.CIDPRODUCTO=M05.CIDPRODUCTO inner join admDocumentos M08 on M10.CIDDOCUMENTO=M08.CIDDOCUMENTO", "where M10.CTEXTOEXTRA1='" & Replace(Convert.ToString(dgvConsulta(1, i).Value), "'", "''") & "' and CCODIGOPRODUCTO='" & Replace(Convert.ToString(dgvConsulta(2, i).Value), "'", "''") & "'", 0).Tables(0)
                 iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=0 WHERE CIDDOCUMENTO=" & dtsProdMov(0)(1))
             End If
 
@@ -220,7 +215,7 @@ Partial Public Class FrmCos08
             iclsFuncionesSDK.iniciaSDK()
 
             codigo = dtsProdMov(0)(0)
-            existencia = CStr(CDbl(dgvConsulta(7, i).Value))
+            existencia = CStr(CDbl(dgvConsulta(6, i).Value))
             aux = SDK_ADMW.fModificaCostoEntrada(codigo, existencia)
 
             ' This delete runs before the SDK result is checked, so it happens even when the cost
@@ -241,6 +236,9 @@ Partial Public Class FrmCos08
 
             End If
         Next
+        iClsManttoTablas.operacion("DELETE FROM tblprorrateoop where folio=" & folio)
+        iClsManttoTablas.operacion("delete transacciomovi from transacciomovi TM inner join transacciodocto TD on TM.iddocto=TD.iddocto where TD.folio=" & folio & " and concep='CT'")
+        iClsManttoTablas.operacion(" delete from transacciodocto where folio=" & folio & " and concep='CT'")
 
         ' The log entry and the success message are reached only when every row succeeded.
         iClsManttoTablas.bitacora(txtFolio.Text, "ELIMINADO", "Prorrateo de gastos")

@@ -430,7 +430,8 @@ Public Class CostosTests
     ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770 y 9771, cuyas entradas (folios 41 y 42)
     ' son de 24.5 piezas a 20 y 60 a 12.5; con el rango de folios, Aceptar reparte 620 por costo total
     ' (490 y 750): 245 y 375. Guardar del flete SV9771 deja el costo de cada entrada en 30 y 18.75 y
-    ' anota en la bitácora del prorrateo el costo anterior (20 y 12.5).
+    ' anota en la bitácora del prorrateo el costo anterior (20 y 12.5). Consultar el folio y Eliminarlo
+    ' con la contraseña devuelve cada entrada a 20 y 12.5 y quita sus renglones.
     <Fact>
     Public Sub ProrrateoReparteElImporteEntreLasOrdenesDelRango()
         AbreEmpresaDemo()
@@ -441,6 +442,9 @@ Public Class CostosTests
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9770, 32, 41, 1, 1), (9771, 32, 42, 1, 1)")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9770, 9770, 32, 9770, 24.5, 20, '9770->OP'), (9771, 9771, 32, 9770, 60, 12.5, '9771->OP')")
         OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
+        Dim clave As String = Sql("SELECT descrip FROM tblconfiguraciontk WHERE ident=79 AND ctipodoc=102")(0)(0).ToString
+        Sql("UPDATE tblconfiguraciontk SET descrip = 'CLAVE9770' WHERE ident=79 AND ctipodoc=102")
+        Dim folio As Integer
         Dim avisos As New List(Of String)
         EnLaOpcion(Of FrmCos08)("M60002", avisos, Sub(frm)
             frm.TxtCodigo.Text = "SV9771"
@@ -457,10 +461,27 @@ Public Class CostosTests
             Assert.Equal({24.5, 60.0}, filas.Select(Function(f) CDbl(f.Cells(2).Value)).ToArray())
             Assert.Equal({245.0, 375.0}, filas.Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
             frm.tsbGuardar.PerformClick()
+            Assert.Equal({30D, 18.75D}, Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771) ORDER BY CIDMOVIMIENTO").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
+            Assert.Equal({20D, 12.5D}, Sql("SELECT costoant FROM tblprorrateoop WHERE ordprod IN ('9770->OP', '9771->OP') ORDER BY ordprod").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
+            folio = CInt(Sql("SELECT DISTINCT folio FROM tblprorrateoop WHERE ordprod = '9770->OP'")(0)(0))
+            frm.tsbConsultar.PerformClick()
+            Using EligeEnBusqueda(CStr(folio), avisos)
+                frm.btnProd.PerformClick()
+            End Using
+            Using ContestaSi(avisos)
+                frm.tsbEliminar.PerformClick()
+            End Using
+            frm.txtClave.Text = "CLAVE9770"
+            frm.btnPwdAceptar.PerformClick()
+            Assert.False(frm.pnlPwd.Visible)
         End Sub)
-        Assert.Equal({"La operación se realizó de forma satisfactoria"}, avisos)
-        Assert.Equal({30D, 18.75D}, Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771) ORDER BY CIDMOVIMIENTO").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
-        Assert.Equal({20D, 12.5D}, Sql("SELECT costoant FROM tblprorrateoop WHERE ordprod IN ('9770->OP', '9771->OP') ORDER BY ordprod").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
+        Sql("UPDATE tblconfiguraciontk SET descrip = @p0 WHERE ident=79 AND ctipodoc=102", clave)
+        Assert.Equal({"La operación se realizó de forma satisfactoria", "¿Desea eliminar el prorrateo? si selecciona sí, se verán afectados los costos actuales de la orden de producción y tendrá que aplicar un recosteo.", "La transacción se realizó de forma exitosa"}, avisos)
+        Assert.Equal({20D, 12.5D}, Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771) ORDER BY CIDMOVIMIENTO").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
+        Assert.Equal(0, Sql("SELECT 1 FROM tblmovcostos WHERE idmovim IN (9770, 9771)").Rows.Count)
+        Assert.Equal(0, Sql("SELECT 1 FROM tblprorrateoop WHERE folio = @p0", folio).Rows.Count)
+        Assert.Equal(1, Sql("SELECT 1 FROM tblbitacora WHERE folio = @p0 AND operacion = 'ELIMINADO' AND modulo = 'Prorrateo de gastos'", folio).Rows.Count)
+        Sql("DELETE FROM tblbitacora WHERE folio = @p0 AND modulo = 'Prorrateo de gastos'", folio)
         BorraOrdenesProrrateo()
     End Sub
 

@@ -85,6 +85,7 @@ Partial Public Class FrmCos13
         txtCtaAbono.Clear()
         txtCtaCargo.Clear()
         txtMonto.Clear()
+        txtMonto1.Clear()
         sOperacion = "Nuevo"
     End Sub
 

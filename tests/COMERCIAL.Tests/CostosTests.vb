@@ -161,11 +161,12 @@ Public Class CostosTests
 
     ' Trabajo: Gastos Ind. de fabricación (FrmCos13, sTipoGasto "GIF"): Nuevo, código, cuentas,
     ' montos, Guardar; el gasto queda en tblgextras, su monto del mes en tblmonext y en el grid.
+    ' Nuevo otra vez y un segundo gasto tecleado (G9702, 1850.25 y 1720.5) se guarda con sus montos.
     <Fact>
     Public Sub GastoIndirectoSeGuardaConSuMontoDelMes()
         AbreEmpresaDemo()
-        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = @p0)", "G9701")
-        Sql("DELETE FROM tblgextras WHERE codgtoext = @p0", "G9701")
+        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext IN (@p0, @p1))", "G9701", "G9702")
+        Sql("DELETE FROM tblgextras WHERE codgtoext IN (@p0, @p1)", "G9701", "G9702")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
                         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos13
@@ -185,16 +186,25 @@ Public Class CostosTests
                             Dim fila As DataGridViewRow = frm.dgvMontos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "G9701")
                             Assert.Equal("Fijo", fila.Cells(7).Value)
                             Assert.Equal(-300.0, CDbl(fila.Cells(6).Value))
+                            frm.tsbNuevo.PerformClick()
+                            frm.txtCodigo.AppendText("G9702")
+                            frm.TxtDescrip.AppendText("AGUA PRUEBA")
+                            frm.txtCtaCargo.AppendText("5102")
+                            frm.txtCtaAbono.AppendText("2102")
+                            frm.txtMonto.AppendText("1850.25")
+                            frm.txtMonto1.AppendText("1720.5")
+                            frm.tsbGuardar.PerformClick()
                         End Using
                     End Sub)
-        Assert.Equal({"Transacción exitosa"}, avisos)
+        Assert.Equal({"Transacción exitosa", "Transacción exitosa"}, avisos)
         Dim dt As DataTable = Sql("SELECT g.tipogasto, g.tipo, m.monto, m.monto1 FROM tblgextras g INNER JOIN tblmonext m ON m.idgtoext = g.idgtoext WHERE g.codgtoext = @p0", "G9701")
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal("GIF", dt.Rows(0)(0).ToString)
         Assert.Equal(1500D, CDec(dt.Rows(0)(2)))
         Assert.Equal(1200D, CDec(dt.Rows(0)(3)))
-        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = @p0)", "G9701")
-        Sql("DELETE FROM tblgextras WHERE codgtoext = @p0", "G9701")
+        Assert.Equal({1850.25D, 1720.5D}, Sql("SELECT m.monto, m.monto1 FROM tblgextras g INNER JOIN tblmonext m ON m.idgtoext = g.idgtoext WHERE g.codgtoext = @p0", "G9702")(0).ItemArray.Select(Function(v) CDec(v)).ToArray())
+        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext IN (@p0, @p1))", "G9701", "G9702")
+        Sql("DELETE FROM tblgextras WHERE codgtoext IN (@p0, @p1)", "G9701", "G9702")
     End Sub
 
     ' Trabajo: reporte "Prorrateo por orden" (FrmRpCos02), por folio del prorrateo CT 9701,

@@ -236,7 +236,7 @@ Public Class FrmIng08
                                           "VALUES (" & idpProduct & ", '" & codPrincipal.Replace("'", "''") & "', '" & nomPrincipal.Replace("'", "''") & "', '" & nomUEstruc.Replace("'", "''") & "', '" & nomUAdmin.Replace("'", "''") & "', " & facP & ", " & unid & ", " & idUnid & ")")
                     End If
                     txtFacConv.Text = "0"
-                    dgvProductos.Rows.Remove(dgvProductos.CurrentRow)
+                    CType(dgvProductos.CurrentRow.DataBoundItem, DataRowView).Delete()
                     CargarDetalles()
                     EnlazarGridConversiones()
                     txtConProducto.Focus()

@@ -357,13 +357,12 @@ Public Class IngenieriaTests
     Public Sub FactorDeConversionSeGuardaConSusUnidadesYSeElimina()
         AbreEmpresaDemo()
         SiembraProducto(9602, "MP9602", "MATERIA FACTOR", 1)
-        Sql("DELETE FROM estruc_producto WHERE idprodu01 = @p0", 9602)
-        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('PT9601', 'MP9602', 'MATERIA FACTOR', 9602, 0, 'MATERIA FACTOR', 3, '2', 1, 'P96')")
-        Sql("DELETE FROM unidad_conversion WHERE cidprodu01 = @p0", 9602)
-        Dim frm As New FrmIng08
+        SiembraProducto(9606, "MP9606", "MATERIA FACTOR DOS", 1)
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9602, 9606)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('PT9601', 'MP9602', 'MATERIA FACTOR', 9602, 0, 'MATERIA FACTOR', 3, '2', 1, 'P96'), ('PT9601', 'MP9606', 'MATERIA FACTOR DOS', 9606, 0, 'MATERIA FACTOR DOS', 3, '2', 1, 'P96')")
+        Sql("DELETE FROM unidad_conversion WHERE cidprodu01 IN (9602, 9606)")
         Dim avisos As New List(Of String)
-        Using CierraAvisos(avisos)
-            Llama(frm, "FRMING08_Load", frm, EventArgs.Empty)
+        EnLaOpcion(Of FrmIng08)("M50010", avisos, Sub(frm)
             ' Cada título de unidad queda sobre su caja: la de estructura y la comercial (del anfitrión).
             Assert.True(Math.Abs(frm.Label2.Left - frm.txtUEstruc.Left) < Math.Abs(frm.Label2.Left - frm.txtUAdmin.Left), frm.Label2.Text)
             Assert.True(Math.Abs(frm.Label10.Left - frm.txtUAdmin.Left) < Math.Abs(frm.Label10.Left - frm.txtUEstruc.Left), frm.Label10.Text)
@@ -371,19 +370,22 @@ Public Class IngenieriaTests
             productos.CurrentCell = productos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codigop").Value.ToString.Trim = "MP9602").Cells("codigop")
             Escribe(frm, "txtFacConv", "2.5")
             Llama(frm, "tstAgregar_Click", frm, EventArgs.Empty)
-        End Using
-        Dim dt As DataTable = Sql("SELECT factconv, uenom, uanom, uidestruc, uidadmin FROM unidad_conversion WHERE cidprodu01 = @p0", 9602)
-        Assert.True(avisos.Count = 0 AndAlso dt.Rows.Count = 1, String.Join(" | ", avisos))
-        Assert.Equal(2.5D, CDec(dt.Rows(0)("factconv")))
-        Assert.Equal("KILOGRAMO", dt.Rows(0)("uenom").ToString.Trim)
-        Assert.Equal("PIEZA", dt.Rows(0)("uanom").ToString.Trim)
-        ' Eliminar: la fila elegida del factor, con la confirmación contestada que sí.
-        Dim conversiones As DataGridView = CType(Campo(frm, "dgvConversiones"), DataGridView)
-        conversiones.CurrentCell = conversiones.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codigo").Value.ToString.Trim = "MP9602").Cells("codigo")
-        Using ContestaSi(avisos)
-            Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
-        End Using
-        frm.Hide()
+            ' La lista deja el producto guardado y conserva el otro.
+            Dim codigos As String() = productos.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigop").Value.ToString.Trim).ToArray()
+            Assert.DoesNotContain("MP9602", codigos)
+            Assert.Contains("MP9606", codigos)
+            Dim dt As DataTable = Sql("SELECT factconv, uenom, uanom, uidestruc, uidadmin FROM unidad_conversion WHERE cidprodu01 = @p0", 9602)
+            Assert.True(avisos.Count = 0 AndAlso dt.Rows.Count = 1, String.Join(" | ", avisos))
+            Assert.Equal(2.5D, CDec(dt.Rows(0)("factconv")))
+            Assert.Equal("KILOGRAMO", dt.Rows(0)("uenom").ToString.Trim)
+            Assert.Equal("PIEZA", dt.Rows(0)("uanom").ToString.Trim)
+            ' Eliminar: la fila elegida del factor, con la confirmación contestada que sí.
+            Dim conversiones As DataGridView = CType(Campo(frm, "dgvConversiones"), DataGridView)
+            conversiones.CurrentCell = conversiones.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codigo").Value.ToString.Trim = "MP9602").Cells("codigo")
+            Using Comun.ContestaSi(avisos)
+                Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+            End Using
+        End Sub)
         Assert.True(Sql("SELECT ident FROM unidad_conversion WHERE cidprodu01 = @p0", 9602).Rows.Count = 0, String.Join(" | ", avisos))
         BorraSiembra()
     End Sub

@@ -173,7 +173,7 @@ Partial Public Class ClsFuncionesTK
             For Each DTR As DataRow In Dtst.Rows
                 iLu = Len(Trim(DTR("CTEXTOEX02")))
                 SnumDocumO = DTR("CTEXTOEX02")
-                numDocorne = CInt(Mid(Trim(DTR("CTEXTOEX02")), 1, SnumDocumO.IndexOf("-")))
+                numDocorne = CInt(System.Text.RegularExpressions.Regex.Match(Mid(Trim(DTR("CTEXTOEX02")), 1, SnumDocumO.IndexOf("-")), "^\d+").Value)
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     sRazonSocial = ICLSdevuelveDts.DevuelveValor("CRAZONSO01", "mgw10008", " Where CIDCONCE01=2 and cFolio=" & CStr(numDocorne), "S")
                 Else

@@ -461,12 +461,13 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: consulta de lotes de producción (FrmGen03): código PT001 y Tab; luego un lote específico.
+    ' Un lote lleva el folio con el identificador de la empresa (9660Q01->OP, como Movimientos en automático).
     <Fact>
     Public Sub ConsultaDeLotesMuestraLasExistenciasPorLote()
         AbreEmpresaDemo()
         BorraLotes()
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CFOLIO, CFECHA, CRAZONSOCIAL, CCANCELADO) VALUES (9660, 32, 1, 9660, @p0, 'ENTRADA LOTES', 0)", New Date(2030, 1, 10))
-        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES, CIDALMACEN, CAFECTAEXISTENCIA, CTEXTOEXTRA2, CMOVTOOCULTO) VALUES (9660, 9660, 1, 12, 1, 1, '9660-1', 0), (9661, 9660, 1, 8, 1, 1, '9660-2', 0)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES, CIDALMACEN, CAFECTAEXISTENCIA, CTEXTOEXTRA2, CMOVTOOCULTO) VALUES (9660, 9660, 1, 12, 1, 1, '9660Q01->OP', 0), (9661, 9660, 1, 8, 1, 1, '9660-2', 0)")
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmGen03
             frm.Show()
@@ -476,7 +477,7 @@ Public Class PlaneacionTests
             Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count > 0)
             ' Los dos lotes son movimientos del mismo documento (la consulta ordena por documento): se comparan ordenados.
-            Assert.Equal({"9660-1", "9660-2"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).OrderBy(Function(l) l).ToArray)
+            Assert.Equal({"9660-2", "9660Q01->OP"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).OrderBy(Function(l) l).ToArray)
             Assert.Equal("20.000", CType(Campo(frm, "txtELote"), TextBox).Text)
             CType(Campo(frm, "txtLote"), TextBox).Text = "9660-2"
             Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)

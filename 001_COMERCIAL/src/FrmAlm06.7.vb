@@ -34,7 +34,7 @@ Partial Public Class FrmAlm06
                             uniMed = iclsDevuelveDts.DevuelveValor("CABREVIATURA", "admProductos M05 inner join admUnidadesMedidaPeso M26 on M05.CIDUNIDADBASE=M26.CIDUNIDAD", "where CIDPRODUCTO=" & dgvDistribucion.Item(cidprodu01.Index, i).Value.ToString().Trim, "S").Trim
                             'c ***************************************
                         End If
-                        DgvEntradas.Rows.Add(dgvDistribucion.Item(1, i).Value.ToString().Trim, dgvDistribucion.Item(cCodigop01.Index, i).Value.ToString().Trim, dgvDistribucion.Item(cDesprod01.Index, i).Value.ToString().Trim, "0-" + dgvDistribucion.Item(corden.Index, i).Value.ToString().Trim, dgvDistribucion.Item(cdocume01.Index, i).Value.ToString().Trim, elfolio, uniMed, dgvDistribucion.Item(UsadoPM.Index, i).Value.ToString().Trim, dgvDistribucion.Item(cidmovim.Index, i).Value.ToString().Trim, "", "1", "", "")
+                        DgvEntradas.Rows.Add(dgvDistribucion.Item(1, i).Value.ToString().Trim, dgvDistribucion.Item(cCodigop01.Index, i).Value.ToString().Trim, dgvDistribucion.Item(cDesprod01.Index, i).Value.ToString().Trim, "0-" + dgvDistribucion.Item(cidmovim.Index, i).Value.ToString().Trim, dgvDistribucion.Item(cdocume01.Index, i).Value.ToString().Trim, elfolio, uniMed, dgvDistribucion.Item(UsadoPM.Index, i).Value.ToString().Trim, dgvDistribucion.Item(cidmovim.Index, i).Value.ToString().Trim, "", "1", "", "")
                     Next
 
                     Dim Fecha = dtpFecha.Value
@@ -59,11 +59,11 @@ Partial Public Class FrmAlm06
                                                                "(Ninguno)",
                                                                "",
                                                                1,
-                                                               OdbConnection.iDecimalesDoctos,
+                                                               1,
                                                                OdbConnection.iDecimalesPrecioVenta,
                                                                "",
                                                                0,
-                                                               0,
+                                                               1,
                                                                idconcepto, 0, "", 1, txtCodConcep.Tag, 0)
                         iclsFuncionesSDK.terminaSDK()
                     End If

@@ -483,15 +483,35 @@ Public Class AlmacenTests
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
                 End Sub)
-                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES, M.CTEXTOEXTRA1, M.CTEXTOEXTRA2 FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY M.CIDMOVIMIENTO", ultimo)
                 Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
-                Assert.Equal("3|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                ' La salida lleva la orden (CTEXTOEXTRA1), su renglón del plan (CTEXTOEXTRA2) y su serie: Modificación
+                ' seguimiento (desde el menú) la abre y la cambia.
+                Assert.Equal("3|MP001|1|10|9470->OP|0-" & ident, String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
                 ' actualizaPlaneacion suma la salida al renglón de la orden.
                 Assert.Equal(10D, CDec(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
                 Dim tran = Sql("SELECT D.tipomov, M.codprod, CAST(M.unidades AS int) FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
                 Assert.Equal("Salida|MP001|10", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
+                EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+                    Application.DoEvents()
+                    frm.cmbTipo.SelectedIndex = 3
+                    Using EligeEnBusqueda("3", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
+                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.DgvMovAlmacen.RowCount = 1, String.Join(" | ", avisos))
+                    frm.DgvMovAlmacen.Rows(0).Cells("cant").Value = "8.5"
+                    Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.LblInfo.Text = "la operación se realizó de forma exitosa", frm.LblInfo.Text & " | " & String.Join(" | ", avisos))
+                End Sub)
+                Assert.Equal(8.5, CDbl(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
+                Assert.Equal(8.5, CDbl(Sql("SELECT CUNIDADES FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)))
             End Sub)
         Finally
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)

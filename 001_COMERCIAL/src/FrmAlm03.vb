@@ -140,9 +140,9 @@ Public Class FrmAlm03
             ElseIf OdbConnection.tipoMovimiento = "EntradaMP" Then
                 Dim admconceptos As String
                 If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
-                    admconceptos = iclsLlenaControl.ElaboraFiltro(3, "Ccodigoc01", "'", "")
+                    admconceptos = iclsLlenaControl.ElaboraFiltro(FrmPrincipal.Susuario, "Ccodigoc01", "'", "")
                 Else
-                    admconceptos = iclsLlenaControl.ElaboraFiltro(3, "CCODIGOCONCEPTO", "", "")
+                    admconceptos = iclsLlenaControl.ElaboraFiltro(FrmPrincipal.Susuario, "CCODIGOCONCEPTO", "'", "")
                 End If
 
                 If admconceptos <> "0" Then

@@ -528,7 +528,8 @@ Public Class AlmacenTests
 
     ' Trabajo: FrmAlm07 Entradas por devolución. La orden 9471 (OP registrada en transacciodocto)
     ' consumió 10 de cada materia prima; se buscan sus órdenes, se elige la 9471, se analiza, se
-    ' devuelven 4 de MP001 y 3 de MP002 y Guardar asienta la entrada del concepto 1.
+    ' devuelven 4 de MP001 y 3 de MP002 y Guardar asienta la entrada del concepto 1, que Modificación
+    ' seguimiento abre.
     <Fact>
     Public Sub EntradaPorDevolucionRegresaLaMateriaPrimaAlAlmacen()
         AbreEmpresaDemo()
@@ -540,6 +541,7 @@ Public Class AlmacenTests
         Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
         Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9471, '', '01/12/2026', 'OP')")
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
         Dim avisos As New List(Of String)
         ' Los renglones de las dos materias primas no tienen un orden fijo: cada uno se busca por su código.
         Dim fila = Function(grid As DataGridView, columna As String, codigo As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value).Trim = codigo)
@@ -573,8 +575,29 @@ Public Class AlmacenTests
                 Assert.Equal({6, 7}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)
                 Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0 ORDER BY M.codprod", transaccion)
                 Assert.Equal("Entrada|MP001", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                ' Modificación seguimiento › Registro de Entrada <<Insumos>>: el Tipo (F3) lista las entradas de la lista
+                ' del usuario 9471, como FrmAlm07, y no el identificador de la empresa (ident 3); el folio trae la devolución.
+                If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
+                Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9471, '1,', 1000)")
+                COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9471"
+                avisos.Clear()
+                EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+                    Application.DoEvents()
+                    frm.cmbTipo.SelectedIndex = 2
+                    Using EligeEnBusqueda("1", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
+                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
+                End Sub)
+                Assert.Empty(avisos)
             End Sub)
         Finally
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
+            Sql("DELETE FROM tblconceptostk WHERE ident=9471 AND ctipodoc=1000")
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)

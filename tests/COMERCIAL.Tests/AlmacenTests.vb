@@ -259,7 +259,7 @@ Public Class AlmacenTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9402")
     End Sub
 
-    ' Trabajo: FrmAmp02 Sustituir, desde el menú. La orden se carga por su clave; cada materia prima que
+    ' Trabajo: FrmAmp02 Sustituir, desde el menú (abre dentro de la pantalla). La orden se carga por su clave; cada materia prima que
     ' se elige lista sus sustitutos; al sustituir MP001 por MP9402 planea_produccion queda con el producto
     ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos.
     <Fact>
@@ -271,6 +271,8 @@ Public Class AlmacenTests
         Dim codigos = Function(grid As DataGridView, columna As String) String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value).Trim).OrderBy(Function(c) c))
         Try
             EnLaOpcion(Of COMERCIAL.FrmAmp02)("M40004", avisos, Sub(frm)
+                ' Abre a su tamaño, como las demás pantallas: no crece hasta los paneles que el diseño deja en x 2890.
+                Assert.True(frm.Width < 2560 AndAlso frm.dgvMPS.Right < frm.ClientSize.Width, frm.Width & " px")
                 frm.txtCProduccion.Text = "9402OP01-000000001->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
                 elige(frm.dgvMP, "codigoMP", "MP002")

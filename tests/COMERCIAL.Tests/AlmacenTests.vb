@@ -259,7 +259,7 @@ Public Class AlmacenTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9402")
     End Sub
 
-    ' Trabajo: FrmAmp02 Sustituir, desde el menú. La orden se carga por su clave; cada materia prima que
+    ' Trabajo: FrmAmp02 Sustituir, desde el menú (abre dentro de la pantalla). La orden se carga por su clave; cada materia prima que
     ' se elige lista sus sustitutos; al sustituir MP001 por MP9402 planea_produccion queda con el producto
     ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos.
     <Fact>
@@ -271,6 +271,8 @@ Public Class AlmacenTests
         Dim codigos = Function(grid As DataGridView, columna As String) String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value).Trim).OrderBy(Function(c) c))
         Try
             EnLaOpcion(Of COMERCIAL.FrmAmp02)("M40004", avisos, Sub(frm)
+                ' Abre a su tamaño, como las demás pantallas: no crece hasta los paneles que el diseño deja en x 2890.
+                Assert.True(frm.Width < 2560 AndAlso frm.dgvMPS.Right < frm.ClientSize.Width, frm.Width & " px")
                 frm.txtCProduccion.Text = "9402OP01-000000001->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
                 elige(frm.dgvMP, "codigoMP", "MP002")
@@ -483,15 +485,35 @@ Public Class AlmacenTests
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
                 End Sub)
-                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
+                Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES, M.CTEXTOEXTRA1, M.CTEXTOEXTRA2 FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY M.CIDMOVIMIENTO", ultimo)
                 Assert.True(movs.Rows.Count = 1, String.Join(" | ", avisos))
-                Assert.Equal("3|MP001|1|10", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                ' La salida lleva la orden (CTEXTOEXTRA1), su renglón del plan (CTEXTOEXTRA2) y su serie: Modificación
+                ' seguimiento (desde el menú) la abre y la cambia.
+                Assert.Equal("3|MP001|1|10|9470->OP|0-" & ident, String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 Assert.Equal(10D, CDec(Sql("SELECT Cunidades FROM acumuladolotestk WHERE lote='LT-9470'")(0)(0)))
                 ' actualizaPlaneacion suma la salida al renglón de la orden.
                 Assert.Equal(10D, CDec(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
                 Dim tran = Sql("SELECT D.tipomov, M.codprod, CAST(M.unidades AS int) FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
                 Assert.Equal("Salida|MP001|10", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
+                EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+                    Application.DoEvents()
+                    frm.cmbTipo.SelectedIndex = 3
+                    Using EligeEnBusqueda("3", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
+                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.DgvMovAlmacen.RowCount = 1, String.Join(" | ", avisos))
+                    frm.DgvMovAlmacen.Rows(0).Cells("cant").Value = "8.5"
+                    Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.LblInfo.Text = "la operación se realizó de forma exitosa", frm.LblInfo.Text & " | " & String.Join(" | ", avisos))
+                End Sub)
+                Assert.Equal(8.5, CDbl(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
+                Assert.Equal(8.5, CDbl(Sql("SELECT CUNIDADES FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)))
             End Sub)
         Finally
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
@@ -508,7 +530,8 @@ Public Class AlmacenTests
 
     ' Trabajo: FrmAlm07 Entradas por devolución. La orden 9471 (OP registrada en transacciodocto)
     ' consumió 10 de cada materia prima; se buscan sus órdenes, se elige la 9471, se analiza, se
-    ' devuelven 4 de MP001 y 3 de MP002 y Guardar asienta la entrada del concepto 1.
+    ' devuelven 4 de MP001 y 3 de MP002 y Guardar asienta la entrada del concepto 1, que Modificación
+    ' seguimiento abre.
     <Fact>
     Public Sub EntradaPorDevolucionRegresaLaMateriaPrimaAlAlmacen()
         AbreEmpresaDemo()
@@ -520,6 +543,7 @@ Public Class AlmacenTests
         Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
         Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9471, '', '01/12/2026', 'OP')")
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
         Dim avisos As New List(Of String)
         ' Los renglones de las dos materias primas no tienen un orden fijo: cada uno se busca por su código.
         Dim fila = Function(grid As DataGridView, columna As String, codigo As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value).Trim = codigo)
@@ -553,8 +577,29 @@ Public Class AlmacenTests
                 Assert.Equal({6, 7}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)
                 Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0 ORDER BY M.codprod", transaccion)
                 Assert.Equal("Entrada|MP001", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                ' Modificación seguimiento › Registro de Entrada <<Insumos>>: el Tipo (F3) lista las entradas de la lista
+                ' del usuario 9471, como FrmAlm07, y no el identificador de la empresa (ident 3); el folio trae la devolución.
+                If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
+                Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9471, '1,', 1000)")
+                COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9471"
+                avisos.Clear()
+                EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+                    Application.DoEvents()
+                    frm.cmbTipo.SelectedIndex = 2
+                    Using EligeEnBusqueda("1", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
+                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
+                End Sub)
+                Assert.Empty(avisos)
             End Sub)
         Finally
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
+            Sql("DELETE FROM tblconceptostk WHERE ident=9471 AND ctipodoc=1000")
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)

@@ -254,7 +254,7 @@ Public Partial Class FrmGen10
 
                     Dim busPorc As Byte = 0
                     For coc = 0 To RowPSurtida.Count - 1
-                        If dtPartidasSurtidasOC.Rows(coc).Item("CIDMOVTO02") <> r.Item("cidmovim01") Then
+                        If RowPSurtida(coc).Item("CIDMOVTO02") <> r.Item("cidmovim01") Then
                             Continue For
                         End If
                         Dim fgg As String = r.Item("CUNIDADES")

@@ -149,7 +149,7 @@ Public Class FrmGen13
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "")
             LimpiarCampos()
 
-            If dgvÓrdenesP.RowCount > 0 Then
+            If dgvÓrdenesP.CurrentRow IsNot Nothing Then
                 ' Columns are read by position: 7 is ident and 8 is cidprodu01, in the order the
                 ' designer adds them. Reordering the grid columns changes which values are read
                 ' here.

@@ -38,7 +38,7 @@ Partial Public Class FrmVts01
                     Dim ban As Byte = 2
                     Dim cadena As String = "los siguientes productos No cuentan con estructura" & Chr(13)
                     Dim prods As String = ""
-                    For x = 0 To DgvPedidos.RowCount - 2
+                    For x = 0 To DgvPedidos.RowCount - 1
                         If arregloEstruct(x).codigo <> "" Then
                             prods &= Chr(13) & Mid(arregloEstruct(x).codigo & Space(5), 1, 11) & Mid(arregloEstruct(x).descrip & Space(8), 1, 30)
                         End If
@@ -60,7 +60,7 @@ Partial Public Class FrmVts01
                     Dim ban As Byte = 1
                     Dim cadena As String = "los siguientes productos No cuentan con estructura" & Chr(13)
                     Dim prods As String = ""
-                    For x = 0 To DgvPedidos.RowCount - 2
+                    For x = 0 To DgvPedidos.RowCount - 1
                         If arregloEstruct(x).codigo <> "" Then
                             prods &= Chr(13) & Mid(arregloEstruct(x).codigo & Space(5), 1, 11) & Mid(arregloEstruct(x).descrip & Space(8), 1, 30)
                         End If

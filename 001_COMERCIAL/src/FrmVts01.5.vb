@@ -210,7 +210,7 @@ Partial Public Class FrmVts01
                         qhubo = qhubo & DgvPedidos.Rows(i).Cells(0).Value & " " & DgvPedidos.Rows(i).Cells("Column2").Value & ControlChars.Cr
 
 
-                        arregloEstruct(cont).codigo = DgvPedidos.Rows(i).Cells("Idprod").Value
+                        arregloEstruct(cont).codigo = DgvPedidos.Rows(i).Cells(0).Value
                         arregloEstruct(cont).descrip = DgvPedidos.Rows(i).Cells("Column2").Value
 
                         cont = cont + 1

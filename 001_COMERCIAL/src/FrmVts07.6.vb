@@ -35,7 +35,7 @@ Partial Public Class FrmVts07
                 dgvDocumento.Item(6, index).Value = dtNuevo(index)(3).ToString '' movorigen
                 Dim mov As String = Trim(dtNuevo(index)(4).ToString)
                 dgvDocumento.Item(7, index).Value = mov
-                Dim query = From row In dtDocumento Where row("Cidprodu01").ToString = mov
+                Dim query = From row In dtDocumento Where row("Cidprodu01").ToString = mov And row("Cidmovim01").ToString = dtNuevo(index)(3).ToString
                 For Each rows In query
                     dgvDocumento.Item("precio", index).Value = FormatNumber(rows("Cprecio"), decPrecio, TriState.False, TriState.False, TriState.False)
                 Next

@@ -329,7 +329,7 @@ namespace HostSdk
             {
                 var d = Fila("SELECT CIDDOCUMENTODE, CFECHA FROM admDocumentos WHERE CIDDOCUMENTO = @p0", aIdDocumento);
                 if (d == null) return ErrDocumento;
-                var p = Fila("SELECT CIDPRODUCTO, CIDUNIDADBASE FROM admProductos WHERE LTRIM(RTRIM(CCODIGOPRODUCTO)) = @p0", Texto(aCodProdSer));
+                var p = Fila("SELECT CIDPRODUCTO, CIDUNIDADBASE, CIMPUESTO1 FROM admProductos WHERE LTRIM(RTRIM(CCODIGOPRODUCTO)) = @p0", Texto(aCodProdSer));
                 if (p == null) return ErrProducto;
                 object idAlmacen = 0;
                 if (Texto(aCodAlmacen) != "")
@@ -339,18 +339,22 @@ namespace HostSdk
                     idAlmacen = a[0];
                 }
                 id = SiguienteId("admMovimientos", "CIDMOVIMIENTO");
+                // The line's tax takes the product's tax rate (admProductos.CIMPUESTO1, a percentage).
+                double neto = aUnidades * aPrecio, impuesto = neto * (p[2] == null ? 0 : Numero(p[2])) / 100;
                 var datos = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase)
                 {
                     { "CIDMOVIMIENTO", id }, { "CIDDOCUMENTO", aIdDocumento }, { "CIDDOCUMENTODE", d[0] },
                     { "CNUMEROMOVIMIENTO", aConsecutivo }, { "CIDPRODUCTO", p[0] }, { "CIDALMACEN", idAlmacen },
                     { "CIDUNIDAD", p[1] ?? 0 }, { "CUNIDADES", aUnidades }, { "CUNIDADESCAPTURADAS", aUnidades },
                     { "CUNIDADESPENDIENTES", aUnidades }, { "CPRECIO", aPrecio }, { "CPRECIOCAPTURADO", aPrecio },
-                    { "CCOSTOCAPTURADO", aCosto }, { "CNETO", aUnidades * aPrecio }, { "CTOTAL", aUnidades * aPrecio }, { "CREFERENCIA", Texto(aReferencia) },
+                    { "CCOSTOCAPTURADO", aCosto }, { "CNETO", neto }, { "CPORCENTAJEIMPUESTO1", p[2] ?? 0 }, { "CIMPUESTO1", impuesto }, { "CTOTAL", neto + impuesto }, { "CREFERENCIA", Texto(aReferencia) },
                     { "CFECHA", d[1] ?? DateTime.Today }, { "CFECHAEXTRA", d[1] ?? DateTime.Today }, { "CIDMOVTOOWNER", 0 }, { "CIDMOVTOORIGEN", 0 },
                     { "CAFECTAEXISTENCIA", AfectaExistencia(d[0]) }
                 };
                 Inserta("admMovimientos", datos);
                 Ejecuta("UPDATE admDocumentos SET CNETO = (SELECT SUM(CNETO) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
+                        "CIMPUESTO1 = (SELECT SUM(CIMPUESTO1) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
+                        "CTOTAL = (SELECT SUM(CTOTAL) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
                         "CTOTALUNIDADES = (SELECT SUM(CUNIDADES) FROM admMovimientos WHERE CIDDOCUMENTO = @p0) WHERE CIDDOCUMENTO = @p0", aIdDocumento);
                 Existencia(id, 1);
                 idDocumento = aIdDocumento; idMovimiento = id; datosMov = null;

@@ -67,6 +67,10 @@ Public Class PedidosPendientesTests
                 Assert.Equal("EN PRODUCCION", hoja.Cell(fila + 1, 10).GetString())
                 Assert.StartsWith("20/06/2030", hoja.Cell(fila + 2, 8).GetString())
                 Assert.Equal(4.0, hoja.Cell(fila + 4, 10).GetDouble())
+                ' Surtida: lo que surtieron de cada partida los documentos que la tienen de origen
+                Assert.Equal(4.0, hoja.Cell(fila + 3, 10).GetDouble())
+                Dim otra As Integer = bloques.Single(Function(c) hoja.Cell(c.Address.RowNumber + 4, 7).GetString() = "MP001").Address.RowNumber
+                Assert.Equal(1.5, hoja.Cell(otra + 3, 10).GetDouble())
                 Assert.Equal("URGENTE", hoja.Cell(fila + 5, 8).GetString())
                 Assert.Equal({"1", "OC-9230"}, {hoja.Cell(fila + 6, 8).GetString(), hoja.Cell(fila + 6, 10).GetString()})
             End Sub)

@@ -339,6 +339,7 @@ Public Class VentasLiberacionTests
     Private Class BuzonSmtp
         Public ReadOnly Puerto As Integer
         Public Recibido As Boolean
+        Public Texto As String = ""
         Private ReadOnly escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         Public Sub New()
             escucha.Start()
@@ -355,6 +356,7 @@ Public Class VentasLiberacionTests
                         escribe.WriteLine("354 datos")
                         Do
                             linea = lee.ReadLine()
+                            Texto &= linea & vbLf
                         Loop Until linea Is Nothing OrElse linea = "."
                         Recibido = True
                         escribe.WriteLine("250 recibido")
@@ -531,6 +533,43 @@ Public Class VentasLiberacionTests
         Finally
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
             BorraPedidoDeDosPartidas(9392, 4)
+        End Try
+    End Sub
+
+    ' Producir en un pedido de tres productos sin estructura (ya en explosión, estado 1): el aviso por correo
+    ' de la operación 2 nombra a los tres por su código.
+    <Fact>
+    Public Sub LiberacionAvisaPorCorreoLosProductosSinEstructura()
+        AbreEmpresaDemo()
+        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9394, 2)
+        Sql("DELETE FROM Estruc_Producto WHERE codigo='E-9389'")
+        Sql("UPDATE admMovimientos SET CIDPRODUCTO=2 WHERE CIDMOVIMIENTO=@p0", 9395)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA, COBSERVAMOV, CAFECTAEXISTENCIA) " &
+            "VALUES (9396, 9394, 3, 3, 9389, 1.25, 1.25, 8, 10, 1.6, 0, 11.6, @p0, '', 3)", Today)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (9394, 1, 'Ventas', 'P', '', 1, 0)")
+        Dim concepto As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident=1 AND ctipodoc=10").Rows.Count = 0
+        If concepto Then SiembraEstado(1, "EN EXPLOSION", 10)
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    AbreConPedido(frm, "9394")
+                    Assert.Equal(3, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+                    Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+                    pwd.Focus()
+                    Pausa(0.3)
+                    pwd.Text = "admin"
+                    Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                End Sub)
+            End Sub)
+            Assert.True(buzon.Recibido)
+            For Each codigo In {"PT001", "MP001", "MP002"}
+                Assert.Contains(codigo, buzon.Texto)
+            Next
+        Finally
+            If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
+            BorraPedidoDeDosPartidas(9394, 2)
         End Try
     End Sub
 End Class

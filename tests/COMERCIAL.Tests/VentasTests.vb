@@ -168,9 +168,9 @@ Public Class VentasTests
         End Try
     End Sub
 
-    ' Calendario de producción: el pedido 9420 (Enter) ofrece su producto planeado una vez aunque tenga dos
+    ' Calendario de producción: el pedido 9420 (Enter) ofrece cada producto planeado una vez aunque tenga dos
     ' secciones; al elegir PT001 de la orden A01 (identificador de una letra) la rejilla muestra sus dos
-    ' secciones y la forma queda utilizable.
+    ' secciones, y al pasar a MP002 de la A02 la suya, sin aviso, y la forma queda utilizable.
     <Fact>
     Public Sub CalendarioMuestraLasSeccionesDelProductoDelPedido()
         AbreEmpresaDemo()
@@ -179,9 +179,12 @@ Public Class VentasTests
             Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, padre, codigo, idprodu01, cnombrep01, seccion, finicial, tinicial, ffinal, tfinal, sufijo, cfechaex01, estado, cancel_vir) " &
                 "VALUES (@p0, 'A01', '', 'P', '0', 'PT001', 1, 'PRODUCTO TERMINADO UNO', @p1, @p2, 1, @p2, 2, @p1, @p2, 0, 0)", 9420, seccion, New Date(2030, 6, seccion))
         Next
+        Sql("INSERT INTO planea_produccion (orden, folio, seriedoc, tipodoc, padre, codigo, idprodu01, cnombrep01, seccion, finicial, tinicial, ffinal, tfinal, sufijo, cfechaex01, estado, cancel_vir) " &
+            "VALUES (@p0, 'A02', '', 'P', '0', 'MP002', 3, 'MATERIA PRIMA DOS', 1, @p1, 1, @p1, 2, 1, @p1, 0, 0)", 9420, New Date(2030, 6, 3))
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
         Dim frm As New FrmGen13
+        Dim filas As New List(Of Integer)
         Try
             EnCulturaMx(Sub()
                             frm.Show()
@@ -190,15 +193,20 @@ Public Class VentasTests
                             Llama(frm, "txtPedido_KeyDown", frm, New KeyEventArgs(Keys.Enter))
                             Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
                             Pausa(0.5)
-                            Assert.Equal({"Seleccione una opción.", "PT001A01"}, CType(Campo(frm, "cbOrdenProd"), ComboBox).Items.Cast(Of DataRowView).Select(Function(r) CStr(r("producto")).Trim).ToArray())
-                            CType(Campo(frm, "cbOrdenProd"), ComboBox).SelectedIndex = 1
-                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
-                            Pausa(0.5)
+                            Dim productos As ComboBox = CType(Campo(frm, "cbOrdenProd"), ComboBox)
+                            Dim textos As List(Of String) = productos.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("producto")).Trim).ToList()
+                            Assert.Equal("Seleccione una opción.", textos(0))
+                            Assert.Equal({"MP002A02", "PT001A01"}, textos.Skip(1).OrderBy(Function(x) x).ToArray())
+                            For Each producto In {"PT001A01", "MP002A02"}
+                                productos.SelectedIndex = textos.IndexOf(producto)
+                                Espera(Function() Not CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).IsBusy)
+                                Pausa(0.5)
+                                filas.Add(CType(Campo(frm, "dgvÓrdenesP"), DataGridView).RowCount)
+                            Next
                         End Sub)
             Assert.Empty(avisos)
-            Dim dgv As DataGridView = CType(Campo(frm, "dgvÓrdenesP"), DataGridView)
-            Assert.Equal(2, dgv.RowCount)
-            Assert.True(dgv.Enabled)
+            Assert.Equal({2, 1}, filas.ToArray())
+            Assert.True(CType(Campo(frm, "dgvÓrdenesP"), DataGridView).Enabled)
         Finally
             t.Stop()
             frm.Close()
@@ -217,6 +225,10 @@ Public Class VentasTests
         Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie) VALUES (@p0, 50, 'Embarques', 'P', '')", folio)
         Sql("INSERT INTO admDomicilios (CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CCOLONIA) VALUES (1, 1, 0, @p0, 'Centro')", "Calle " & folio)
         Sql("INSERT INTO Mov_embarque (folio, pedido, idclien01, crazonso01, cidprodu01, cnombrep01, cantidad, movorigen, smaquila, cidalmacen, movfinal) VALUES (@p0, @p0, 1, 'CLIENTE DEMO SA DE CV', 1, 'PRODUCTO TERMINADO UNO', 5, @p0, 0, 1, 0)", folio)
+        ' otro pedido (folio + 50) del mismo producto a otro precio
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CIDAGENTE, CUNIDADESPENDIENTES, CCANCELADO) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV', 1, 2.5, 0)", folio + 50, Today)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO) VALUES (@p0, @p0, 1, 1, 1, 2.5, 2.5, 90.5)", folio + 50)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie) VALUES (@p0, 50, 'Embarques', 'P', '')", folio + 50)
     End Sub
 
     Private Shared Sub BorraEmbarque(folio As Integer)
@@ -230,7 +242,9 @@ Public Class VentasTests
         Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", folio)
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", folio)
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", folio)
-        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", folio)
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (@p0, @p1)", folio, folio + 50)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", folio + 50)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", folio + 50)
         Sql("DELETE FROM admDomicilios WHERE CNOMBRECALLE=@p0", "Calle " & folio)
     End Sub
 
@@ -275,11 +289,13 @@ Public Class VentasTests
                     Assert.DoesNotContain("9201", dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Cfolio").Value)))
                 End Sub)
             End Sub)
-            Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
+            Dim factura As DataTable = Sql("SELECT M8.CIDCLIENTEPROVEEDOR, M10.CUNIDADES, M10.CIDMOVIMIENTO, M10.CIDMOVTOORIGEN, M8.CNETO, M8.CIMPUESTO1, M8.CTOTAL FROM admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO WHERE M8.CIDCONCEPTODOCUMENTO=4 AND M8.CFOLIO=@p0", CDbl(folio))
             Assert.Equal(1, factura.Rows.Count)
             Assert.Equal(1, CInt(factura.Rows(0)(0)))
             Assert.Equal(5, CInt(factura.Rows(0)(1)))
             Assert.Equal(9201, CInt(factura.Rows(0)(3)))
+            ' neto, IVA (el 16 % de PT001) y total de la factura, como los suma Verif. Crédito
+            Assert.Equal({500.0, 80.0, 580.0}, {CDbl(factura.Rows(0)(4)), CDbl(factura.Rows(0)(5)), CDbl(factura.Rows(0)(6))})
             ' la partida del embarque apunta al movimiento que la facturó y el pedido ya no tiene pendientes
             Assert.Equal(CInt(factura.Rows(0)(2)), CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9201).Rows(0)(0)))
             Assert.Equal(0, CInt(Sql("SELECT CUNIDADESPENDIENTES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9201).Rows(0)(0)))

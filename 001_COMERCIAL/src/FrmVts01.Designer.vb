@@ -798,9 +798,9 @@ Partial Class FrmVts01
         Me.pnlMsg.Controls.Add(Me.CmbTipoDoc)
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.LblInfo)
-        Me.pnlMsg.Location = New System.Drawing.Point(421, 38)
+        Me.pnlMsg.Location = New System.Drawing.Point(421, 0)
         Me.pnlMsg.Name = "pnlMsg"
-        Me.pnlMsg.Size = New System.Drawing.Size(633, 14)
+        Me.pnlMsg.Size = New System.Drawing.Size(633, 19)
         Me.pnlMsg.TabIndex = 2
         '
         'CmbTipoDoc

@@ -472,7 +472,7 @@ Public Class VentasLiberacionTests
 
     ' Desde el menú, Embarque: con la contraseña equivocada no hace nada; con la buena (cliente con crédito) en
     ' un pedido de dos partidas sin fechas del cliente, guarda la fecha de cada partida, envía el aviso de la
-    ' operación 29 y deja cada partida en el estado 14 (tipodoc 'P'), marcado en admDocumentos.
+    ' operación 29 y deja cada partida en el estado 14 (tipodoc 'P'), marcado en admDocumentos, con el estado a la vista.
     <Fact>
     Public Sub LiberacionEnviaElPedidoAEmbarques()
         AbreEmpresaDemo()
@@ -487,6 +487,12 @@ Public Class VentasLiberacionTests
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
                     LiberaConContrasena(frm, 9390, "TstEmbarque_Click", buzon)
                     Assert.Equal(Sql("SELECT clave FROM tblconceptostk WHERE ident=14 AND ctipodoc=10").Rows(0)(0).ToString.Trim, CType(Campo(frm, "LblEdo"), Label).Text)
+                    ' la franja de mensajes no tapa el estado ni el acceso
+                    Dim franja As Control = CType(Campo(frm, "pnlMsg"), Control)
+                    For Each nombre In {"Label12", "LblEdo", "Label11"}
+                        Dim c As Control = CType(Campo(frm, nombre), Control)
+                        Assert.False(franja.RectangleToScreen(franja.ClientRectangle).IntersectsWith(c.RectangleToScreen(c.ClientRectangle)), nombre)
+                    Next
                 End Sub)
             End Sub)
             Assert.Empty(avisos)

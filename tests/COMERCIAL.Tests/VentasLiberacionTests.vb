@@ -549,6 +549,8 @@ Public Class VentasLiberacionTests
         AbreEmpresaDemo()
         Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9394, 2)
         Sql("DELETE FROM Estruc_Producto WHERE codigo='E-9389'")
+        ' sin estructura aunque otra prueba les haya dejado una (se devuelve al final)
+        Sql("UPDATE estruc_producto SET n_optimo=9394 WHERE idprodu01 IN (1, 2, 3) AND n_optimo=1")
         Sql("UPDATE admMovimientos SET CIDPRODUCTO=2 WHERE CIDMOVIMIENTO=@p0", 9395)
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA, COBSERVAMOV, CAFECTAEXISTENCIA) " &
             "VALUES (9396, 9394, 3, 3, 9389, 1.25, 1.25, 8, 10, 1.6, 0, 11.6, @p0, '', 3)", Today)
@@ -575,6 +577,7 @@ Public Class VentasLiberacionTests
             Next
         Finally
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
+            Sql("UPDATE estruc_producto SET n_optimo=1 WHERE n_optimo=9394")
             BorraPedidoDeDosPartidas(9394, 2)
         End Try
     End Sub

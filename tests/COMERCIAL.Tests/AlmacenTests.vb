@@ -408,6 +408,24 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' Modificación seguimiento (FrmAlm03) desde el menú, en una empresa con identificador (tblconceptostk ident 3):
+    ' el tipo, su concepto (F3) y el documento asentado después de "ultimo" (F3); luego, lo que sigue.
+    Private Shared Sub AbreEnModificacionSeguimiento(tipo As Integer, concepto As String, ultimo As Integer, avisos As List(Of String), luego As Action(Of COMERCIAL.FrmAlm03))
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
+        EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
+            Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+            Application.DoEvents()
+            frm.cmbTipo.SelectedIndex = tipo
+            Using EligeEnBusqueda(concepto, avisos)
+                Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+            End Using
+            Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
+                Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+            End Using
+            luego(frm)
+        End Sub)
+    End Sub
+
     ' Orden 9470 (folio vacío, "9470->OP"): PT001 con 5 por producir y su materia prima MP001 (10).
     Private Shared Function SiembraOrden9470() As Integer
         Sql("DELETE FROM planea_produccion WHERE orden=9470")
@@ -496,17 +514,7 @@ Public Class AlmacenTests
                 Assert.Equal(10D, CDec(Sql("SELECT salida_act FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
                 Dim tran = Sql("SELECT D.tipomov, M.codprod, CAST(M.unidades AS int) FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", transaccion)
                 Assert.Equal("Salida|MP001|10", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
-                If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
-                EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
-                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
-                    Application.DoEvents()
-                    frm.cmbTipo.SelectedIndex = 3
-                    Using EligeEnBusqueda("3", avisos)
-                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
-                    End Using
-                    Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
-                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
-                    End Using
+                AbreEnModificacionSeguimiento(3, "3", ultimo, avisos, Sub(frm)
                     Assert.True(frm.DgvMovAlmacen.RowCount = 1, String.Join(" | ", avisos))
                     frm.DgvMovAlmacen.Rows(0).Cells("cant").Value = "8.5"
                     Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
@@ -579,20 +587,10 @@ Public Class AlmacenTests
                 Assert.Equal("Entrada|MP001", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 ' Modificación seguimiento › Registro de Entrada <<Insumos>>: el Tipo (F3) lista las entradas de la lista
                 ' del usuario 9471, como FrmAlm07, y no el identificador de la empresa (ident 3); el folio trae la devolución.
-                If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
                 Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9471, '1,', 1000)")
                 COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9471"
                 avisos.Clear()
-                EnLaOpcion(Of COMERCIAL.FrmAlm03)("M40011", avisos, Sub(frm)
-                    Espera(Function() Not frm.BackgroundWorker1.IsBusy)
-                    Application.DoEvents()
-                    frm.cmbTipo.SelectedIndex = 2
-                    Using EligeEnBusqueda("1", avisos)
-                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
-                    End Using
-                    Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
-                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
-                    End Using
+                AbreEnModificacionSeguimiento(2, "1", ultimo, avisos, Sub(frm)
                     Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
                 End Sub)
                 Assert.Empty(avisos)

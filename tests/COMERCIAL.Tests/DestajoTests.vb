@@ -59,24 +59,35 @@ Public Class DestajoTests
         End Try
     End Sub
 
-    ' Minutos de comida (661) y de jornada (663) del día, de la configuración de destajos, mientras
-    ' abre la forma.
-    Private Shared Function AbreAsignacion() As FrmGen22
+    ' Minutos de comida (661) y de jornada (663) del día, de la configuración de destajos, donde faltan;
+    ' devuelve los tipos agregados (con el ident dado) para BorraMinutosDelDia.
+    Private Shared Function SiembraMinutosDelDia(ident As Integer) As List(Of Integer)
         Dim dia As String = {"DOMINGO", "LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO"}(CInt(Now.DayOfWeek))
         Dim agregados As New List(Of Integer)
         For Each tipo As Integer In {661, 663}
             If Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=@p0 AND descrip=@p1", tipo, dia).Rows.Count = 0 Then
-                Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (9130,@p0,@p1,0,@p2)", If(tipo = 661, 60, 480), dia, tipo)
+                Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (@p3,@p0,@p1,0,@p2)", If(tipo = 661, 60, 480), dia, tipo, ident)
                 agregados.Add(tipo)
             End If
         Next
+        Return agregados
+    End Function
+
+    Private Shared Sub BorraMinutosDelDia(ident As Integer, agregados As List(Of Integer))
+        For Each tipo As Integer In agregados
+            Sql("DELETE FROM tblconfiguraciontk WHERE ident=@p1 AND ctipodoc=@p0", tipo, ident)
+        Next
+    End Sub
+
+    ' Minutos de comida (661) y de jornada (663) del día, de la configuración de destajos, mientras
+    ' abre la forma.
+    Private Shared Function AbreAsignacion() As FrmGen22
+        Dim agregados As List(Of Integer) = SiembraMinutosDelDia(9130)
         Dim frm As New FrmGen22
         Try
             frm.Show()
         Finally
-            For Each tipo As Integer In agregados
-                Sql("DELETE FROM tblconfiguraciontk WHERE ident=9130 AND ctipodoc=@p0", tipo)
-            Next
+            BorraMinutosDelDia(9130, agregados)
         End Try
         Return frm
     End Function
@@ -137,14 +148,7 @@ Public Class DestajoTests
             "VALUES (9241, 9241, 2, 9241, 1, 10, 2, 15.5, '924101', @p0, 1, 0, 1, 1, 0, 0, 9241), (9242, 9241, 2, 9241, 2, 5.5, 2, 15.5, '924102', @p0, 1, 0, 1, 1, 0, 0, 9241)", Today)
         Dim etiqueta As Boolean = Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0
         If etiqueta Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9241, 1, 'CUPON PRODUCTIVO 9241', 'CP', 110, 51)")
-        Dim dia As String = {"DOMINGO", "LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO"}(CInt(Now.DayOfWeek))
-        Dim agregados As New List(Of Integer)
-        For Each tipo As Integer In {661, 663}
-            If Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc=@p0 AND descrip=@p1", tipo, dia).Rows.Count = 0 Then
-                Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (9241,@p0,@p1,0,@p2)", If(tipo = 661, 60, 480), dia, tipo)
-                agregados.Add(tipo)
-            End If
-        Next
+        Dim agregados As List(Of Integer) = SiembraMinutosDelDia(9241)
         Dim avisos As New List(Of String)
         Try
             EnCulturaMx(
@@ -174,9 +178,7 @@ Public Class DestajoTests
         Finally
             BorraCuponesEscaneados()
             If etiqueta Then Sql("DELETE FROM tblEtiqueta WHERE Id = 9241")
-            For Each tipo As Integer In agregados
-                Sql("DELETE FROM tblconfiguraciontk WHERE ident=9241 AND ctipodoc=@p0", tipo)
-            Next
+            BorraMinutosDelDia(9241, agregados)
         End Try
     End Sub
 

@@ -19,9 +19,9 @@ Partial Public Class FrmCos08
 
             cadfolioini = cmbFolioInicio.Text : CadFolioFin = cmbFolioFin.Text
 
-            ' The folio text ("9081A->OP") starts with the order number, the part kept.
-            cadfolioini = NumeroSql(Val(cadfolioini))
-            CadFolioFin = NumeroSql(Val(CadFolioFin))
+            ' The folio text ("9081A->OP") starts with the order number, its leading digits (Val reads "5501D01" as 55010).
+            cadfolioini = NumeroSql(Val(System.Text.RegularExpressions.Regex.Match(cadfolioini, "^\d+").Value))
+            CadFolioFin = NumeroSql(Val(System.Text.RegularExpressions.Regex.Match(CadFolioFin, "^\d+").Value))
 
             ''validar texto vacío
             If txtImporte.Text = "" Then

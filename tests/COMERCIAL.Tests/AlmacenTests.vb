@@ -141,13 +141,14 @@ Public Class AlmacenTests
     End Sub
 
     ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
-    ' con folio vacío o con letras: la orden carga su producto terminado y la mezcla (sección 4).
+    ' con folio vacío o con la letra de la empresa (E01-…, que Val leía como exponente): la orden elegida
+    ' con F3 carga su estado, su producto terminado y la mezcla (sección 4).
     <Fact>
     Public Sub SustitucionDeMezclasCargaLaOrdenPorSuClave()
         AbreEmpresaDemo()
         Dim avisos As New List(Of String)
         Try
-            For Each orden In {New Object() {9403, ""}, New Object() {9404, "OP01-000000001"}}
+            For Each orden In {New Object() {9403, ""}, New Object() {9404, "E01-0000000004"}}
                 Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden(0))
                 Sql("DELETE FROM seguimiento WHERE cfolio=@p0", orden(0))
                 For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 4}}
@@ -156,13 +157,15 @@ Public Class AlmacenTests
                 Next
                 Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden(0))
             Next
-            For Each clave In {"9403->OP", "9404OP01-000000001->OP"}
+            For Each clave In {"9403->OP", "9404E01-0000000004->OP"}
                 Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
                     frm.Show()
                     Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
-                    frm.txtCProduccion.Text = clave
-                    Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                    Using EligeEnBusqueda(clave, avisos)
+                        Llama(frm, "cmdF3Produccion_Click", frm, EventArgs.Empty)
+                    End Using
                     Assert.True(frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = 1, clave & ": " & String.Join(" | ", avisos))
+                    Assert.Equal("EN PRODUCCION", frm.lblEstado.Text)
                     Assert.Equal("MP001", CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
                     ' Sin mezclas sustitutas en cat_sustitutos no hay nada que sustituir.
                     frm.tstSustituir.PerformClick()
@@ -176,7 +179,7 @@ Public Class AlmacenTests
         End Try
     End Sub
 
-    ' Trabajo: FrmAmp03 Sustituir, desde el menú. La mezcla MZ9405 (unidad 1) de la orden tiene por
+    ' Trabajo: FrmAmp03 Sustituir, desde el menú. La mezcla MZ9405 (unidad 1) de la orden 9405D01-… (letra D) tiene por
     ' sustitutas MZ9406 y MZ9407 (cat_sustitutos, factor 1), cada una con su estructura óptima en kilos
     ' (unidad 2): al sustituir, la mezcla vieja y su hijo salen de planea_produccion y entran la mezcla
     ' nueva (cantidad 5 + merma 5 %, sección 4 y la unidad de su estructura) y sus hijos; la orden la
@@ -201,7 +204,7 @@ Public Class AlmacenTests
             BorraOrdenMezcla()
             For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9405", 9405, 4}, New Object() {"MZ9405", "MP002", 3, 3}}
                 Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
-                    "VALUES (9405, 'OP01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, '1', 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026/12/01', '2026/12/02')", renglon(0), renglon(1), renglon(2), renglon(3))
+                    "VALUES (9405, 'D01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, '1', 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026/12/01', '2026/12/02')", renglon(0), renglon(1), renglon(2), renglon(3))
             Next
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9405, 21, 'OP', '')")
             ' La mezcla con su fecha (CFECCOSEX1), que el anfitrión siempre llena.
@@ -215,7 +218,7 @@ Public Class AlmacenTests
             Next
             EnLaOpcion(Of COMERCIAL.FrmAmp03)("M40006", avisos, Sub(frm)
                 Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
-                frm.txtCProduccion.Text = "9405OP01-000000001->OP"
+                frm.txtCProduccion.Text = "9405D01-000000001->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
                 sustituye(frm, "MZ9406")
                 Assert.Equal({"0 PT001 1 1 1 5", "MZ-9406 MP001 2 3 2 3.15", "MZ-9406 MP002 3 3 2 2.1", "PT001 MZ-9406 9406 4 2 5.25"}, plan())
@@ -436,16 +439,23 @@ Public Class AlmacenTests
         Return CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9470 AND seccion=3")(0)(0))
     End Function
 
-    ' FrmAlm06 Distribuir › Libre: las órdenes 9470 y 9473 (10 de MP001 cada una) se pasan a la lista,
-    ' Filtrar trae su materia prima; Aceptar sin cantidades lo avisa, y con 6 capturados los reparte
-    ' según la explosión (3 y 3).
+    ' FrmAlm06 Distribuir, en una empresa de identificador D: las órdenes 9470D01 y 9473D01 (10 de MP001
+    ' cada una). › Libre: se pasan a la lista, Filtrar trae su materia prima; Aceptar sin cantidades lo
+    ' avisa, y con 6 capturados los reparte según la explosión (3 y 3). › Rango de folios: desde la 9473D01
+    ' la lista Hasta no ofrece la 9470D01 (Val leía 9473D01 como exponente); de la 9470D01 a la 9473D01
+    ' reparte igual.
     <Fact>
     Public Sub DistribucionLibreReparteLaCantidadEntreLasOrdenes()
         AbreEmpresaDemo()
         SiembraOrden9470()
         Sql("DELETE FROM planea_produccion WHERE orden=9473")
+        Sql("UPDATE planea_produccion SET folio='D01' WHERE orden=9470")
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
             "SELECT 9473, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo FROM planea_produccion WHERE orden=9470")
+        Dim anterior As DataTable = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
+        If anterior.Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'D', 'Identificador de empresa', 1000)") Else Sql("UPDATE tblconceptostk SET clave='D' WHERE ident=3 AND ctipodoc=1000")
+        Dim reparto = Function(frm As COMERCIAL.FrmAlm06) frm.dgvDistribucion.Rows.Cast(Of DataGridViewRow).
+                          Select(Function(r) r.Cells(0).Value & "|" & CDbl(r.Cells(4).Value) & "|" & r.Cells(5).Value).OrderBy(Function(x) x).ToArray
         Dim avisos As New List(Of String)
         Try
             EnCulturaMx(Sub()
@@ -453,7 +463,7 @@ Public Class AlmacenTests
                     frm.Show()
                     Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
                     frm.rdbLibre.Checked = True
-                    For Each orden In {"9470->OP", "9473->OP"}
+                    For Each orden In {"9470D01->OP", "9473D01->OP"}
                         frm.dgvFuente.CurrentCell = frm.dgvFuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = orden).Cells(1)
                         Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
                     Next
@@ -466,12 +476,22 @@ Public Class AlmacenTests
                     mp.Cells(4).Value = "6"
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvDistribucion.RowCount = 2, String.Join(" | ", avisos))
-                    Assert.Equal({"9470->OP|3|1", "9473->OP|3|1"}, frm.dgvDistribucion.Rows.Cast(Of DataGridViewRow).
-                                 Select(Function(r) r.Cells(0).Value & "|" & CDbl(r.Cells(4).Value) & "|" & r.Cells(5).Value).OrderBy(Function(x) x).ToArray)
+                    Assert.Equal({"9470D01->OP|3|1", "9473D01->OP|3|1"}, reparto(frm))
+                    frm.rdbFolio.PerformClick()
+                    frm.cmbFolioInicio.SelectedItem = "9473D01->OP"
+                    Assert.Equal(-1, frm.cmbFolioFin.FindStringExact("9470D01->OP"))
+                    frm.cmbFolioInicio.SelectedItem = "9470D01->OP"
+                    frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9473D01->OP")
+                    Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                    frm.dgvMateriaPrima.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001").Cells(4).Value = "6"
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Assert.Equal({"9470D01->OP|3|1", "9473D01->OP|3|1"}, reparto(frm))
                 End Using
             End Sub)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
             Sql("DELETE FROM planea_produccion WHERE orden IN (9470, 9473)")
+            If anterior.Rows.Count = 0 Then Sql("DELETE FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000") Else Sql("UPDATE tblconceptostk SET clave=@p0 WHERE ident=3 AND ctipodoc=1000", anterior(0)(0))
         End Try
     End Sub
 

@@ -427,7 +427,7 @@ Public Class CostosTests
     End Sub
 
     Private Shared Sub BorraOrdenesProrrateo()
-        For Each folio As DataRow In Sql("SELECT DISTINCT folio FROM tblprorrateoop WHERE ordprod IN ('9770->OP', '9771->OP')").Rows
+        For Each folio As DataRow In Sql("SELECT DISTINCT folio FROM tblprorrateoop WHERE ordprod IN ('9770D01->OP', '9771E01->OP')").Rows
             BorraProrrateo(CInt(folio(0)))
         Next
         Sql("DELETE FROM tblmovcostos WHERE idmovim IN (9770, 9771)")
@@ -437,8 +437,9 @@ Public Class CostosTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9770, 9771)")
     End Sub
 
-    ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770 y 9771, cuyas entradas (folios 41 y 42)
-    ' son de 24.5 piezas a 20 y 60 a 12.5; con el rango de folios, Aceptar reparte 620 por costo total
+    ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770D01 y 9771E01 (folio con la letra D o E de la
+    ' empresa), cuyas entradas (folios 41 y 42) son de 24.5 piezas a 20 y 60 a 12.5; la lista Hasta empieza
+    ' en la orden Desde; con el rango de folios, Aceptar reparte 620 por costo total
     ' (490 y 750): 245 y 375. Guardar del flete SV9771 deja el costo de cada entrada en 30 y 18.75 y
     ' anota en la bitácora del prorrateo el costo anterior (20 y 12.5). Consultar el folio y Eliminarlo
     ' con la contraseña devuelve cada entrada a 20 y 12.5 y quita sus renglones.
@@ -448,9 +449,9 @@ Public Class CostosTests
         BorraOrdenesProrrateo()
         SiembraProducto(9770, "PT9770", "PRODUCTO PRORRATEADO")
         SiembraProducto(9771, "SV9771", "FLETE 9771")
-        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, seriedoc, tipodoc, seccion, ent_prod, bcierrecos) VALUES ('0', 'O9770', 9770, 9770, '', '', 'OP', 1, 24.5, 0), ('0', 'O9771', 9770, 9771, '', '', 'OP', 1, 60, 0)")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, seriedoc, tipodoc, seccion, ent_prod, bcierrecos) VALUES ('0', 'O9770', 9770, 9770, 'D01', '', 'OP', 1, 24.5, 0), ('0', 'O9771', 9770, 9771, 'E01', '', 'OP', 1, 60, 0)")
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9770, 32, 41, 1, 1), (9771, 32, 42, 1, 1)")
-        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9770, 9770, 32, 9770, 24.5, 20, '9770->OP'), (9771, 9771, 32, 9770, 60, 12.5, '9771->OP')")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9770, 9770, 32, 9770, 24.5, 20, '9770D01->OP'), (9771, 9771, 32, 9770, 60, 12.5, '9771E01->OP')")
         OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Dim clave As String = Sql("SELECT descrip FROM tblconfiguraciontk WHERE ident=79 AND ctipodoc=102")(0)(0).ToString
         Sql("UPDATE tblconfiguraciontk SET descrip = 'CLAVE9770' WHERE ident=79 AND ctipodoc=102")
@@ -463,17 +464,19 @@ Public Class CostosTests
             frm.txtImporte.Text = "620"
             frm.tsbAgregar.PerformClick()
             frm.rdbFolio.Checked = True
-            frm.cmbFolioInicio.SelectedItem = "9770->OP"
-            frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9771->OP")
+            frm.cmbFolioInicio.SelectedItem = "9771E01->OP"
+            Assert.Equal(-1, frm.cmbFolioFin.FindStringExact("9770D01->OP"))
+            frm.cmbFolioInicio.SelectedItem = "9770D01->OP"
+            frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9771E01->OP")
             frm.tsbAceptarMovEnl.PerformClick()
             Dim filas = frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).OrderBy(Function(f) CStr(f.Cells(0).Value)).ToList()
-            Assert.Equal({"9770->OP", "9771->OP"}, filas.Select(Function(f) CStr(f.Cells(0).Value)).ToArray())
+            Assert.Equal({"9770D01->OP", "9771E01->OP"}, filas.Select(Function(f) CStr(f.Cells(0).Value)).ToArray())
             Assert.Equal({24.5, 60.0}, filas.Select(Function(f) CDbl(f.Cells(2).Value)).ToArray())
             Assert.Equal({245.0, 375.0}, filas.Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
             frm.tsbGuardar.PerformClick()
             Assert.Equal({30D, 18.75D}, Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO IN (9770, 9771) ORDER BY CIDMOVIMIENTO").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
-            Assert.Equal({20D, 12.5D}, Sql("SELECT costoant FROM tblprorrateoop WHERE ordprod IN ('9770->OP', '9771->OP') ORDER BY ordprod").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
-            folio = CInt(Sql("SELECT DISTINCT folio FROM tblprorrateoop WHERE ordprod = '9770->OP'")(0)(0))
+            Assert.Equal({20D, 12.5D}, Sql("SELECT costoant FROM tblprorrateoop WHERE ordprod IN ('9770D01->OP', '9771E01->OP') ORDER BY ordprod").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
+            folio = CInt(Sql("SELECT DISTINCT folio FROM tblprorrateoop WHERE ordprod = '9770D01->OP'")(0)(0))
             frm.tsbConsultar.PerformClick()
             Using EligeEnBusqueda(CStr(folio), avisos)
                 frm.btnProd.PerformClick()

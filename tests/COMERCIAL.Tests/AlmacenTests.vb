@@ -142,7 +142,7 @@ Public Class AlmacenTests
 
     ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
     ' con folio vacío o con la letra de la empresa (E01-…, que Val leía como exponente): la orden elegida
-    ' con F3 carga su estado, su producto terminado y la mezcla (sección 4).
+    ' con F3 o tecleada carga su estado, su producto terminado y la mezcla (sección 4).
     <Fact>
     Public Sub SustitucionDeMezclasCargaLaOrdenPorSuClave()
         AbreEmpresaDemo()
@@ -158,19 +158,26 @@ Public Class AlmacenTests
                 Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden(0))
             Next
             For Each clave In {"9403->OP", "9404E01-0000000004->OP"}
-                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
-                    frm.Show()
-                    Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
-                    Using EligeEnBusqueda(clave, avisos)
-                        Llama(frm, "cmdF3Produccion_Click", frm, EventArgs.Empty)
+                For Each conF3 In {True, False}
+                    Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
+                        frm.Show()
+                        Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
+                        If conF3 Then
+                            Using EligeEnBusqueda(clave, avisos)
+                                Llama(frm, "cmdF3Produccion_Click", frm, EventArgs.Empty)
+                            End Using
+                        Else
+                            frm.txtCProduccion.Text = clave
+                            Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                        End If
+                        Assert.True(frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = 1, clave & ": " & String.Join(" | ", avisos))
+                        Assert.Equal("EN PRODUCCION", frm.lblEstado.Text)
+                        Assert.Equal("MP001", CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
+                        ' Sin mezclas sustitutas en cat_sustitutos no hay nada que sustituir.
+                        frm.tstSustituir.PerformClick()
+                        Assert.Equal("No cuenta con mezclas sustitutas", frm.lblMensajes.Text)
                     End Using
-                    Assert.True(frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = 1, clave & ": " & String.Join(" | ", avisos))
-                    Assert.Equal("EN PRODUCCION", frm.lblEstado.Text)
-                    Assert.Equal("MP001", CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
-                    ' Sin mezclas sustitutas en cat_sustitutos no hay nada que sustituir.
-                    frm.tstSustituir.PerformClick()
-                    Assert.Equal("No cuenta con mezclas sustitutas", frm.lblMensajes.Text)
-                End Using
+                Next
             Next
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally

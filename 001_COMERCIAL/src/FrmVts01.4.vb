@@ -40,7 +40,7 @@ Partial Public Class FrmVts01
                     codigo = 2
                     info = "Los siguientes productos no cuentan con estructura" & vbCr
                     Dim productosSinEstructura As String = ""
-                    For i = 2 To Me.DgvPedidos.RowCount - 2
+                    For i = 0 To Me.DgvPedidos.RowCount - 1
                         If arregloEstruct(i).codigo <> "" Then
                             productosSinEstructura = productosSinEstructura & vbCr & Mid(arregloEstruct(i).codigo & Space(20), 1, 20) & Mid(arregloEstruct(i).descrip & Space(50), 1, 50)
                         End If
@@ -60,7 +60,7 @@ Partial Public Class FrmVts01
                     codigo = 0
                     info = "los siguientes productos No cuentan con estructura" & vbCr
                     Dim productosSinEstructura As String = ""
-                    For i = 2 To Me.DgvPedidos.RowCount - 3
+                    For i = 0 To Me.DgvPedidos.RowCount - 1
                         If arregloEstruct(i).codigo <> "" Then
                             productosSinEstructura = productosSinEstructura & vbCr & Mid(arregloEstruct(i).codigo & Space(20), 1, 20) & Mid(arregloEstruct(i).descrip & Space(50), 1, 50)
                         End If

@@ -68,7 +68,7 @@ Partial Public Class FrmVts01
 
         If IClsDevuelveDts.DevuelveValor("Validar", "tblconfiguraciontk", "WHERE ident = 18", "S") = True Then
 
-            For n = 0 To DgvPedidos.RowCount - 2
+            For n = 0 To DgvPedidos.RowCount - 1
 
                 idProd = CInt(DgvPedidos.Item("Idprod", n).Value)
                 Dim precioLista As Double
@@ -178,7 +178,7 @@ Partial Public Class FrmVts01
         Dim idprd As String
         Dim cantEnviada As Double
         Dim fact As String
-        For n = 0 To DgvPedidos.RowCount - 2
+        For n = 0 To DgvPedidos.RowCount - 1
             idprd = DgvPedidos.Item("Idprod", n).Value
             cantEnviada = CDbl(DgvPedidos.Item("Column3", n).Value)
             fact = DgvPedidos.Item("Column1", n).Value

@@ -542,6 +542,81 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' Embarque con las revisiones encendidas, en un pedido de tres partidas sin estructura, cada una a 0.25 sobre
+    ' su lista de precios (18) y fuera del empaque de 0.75 (15): con Validar (13) el correo de la operación 5
+    ' nombra las tres; sin él, el correo también, y las dos revisiones nombran las tres, la última incluida
+    ' (el orden de las partidas en la rejilla es el de la consulta); luego se detiene por existencias.
+    <Fact>
+    Public Sub LiberacionEmbarqueRevisaTodasLasPartidas()
+        AbreEmpresaDemo()
+        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9397, 5)
+        Sql("DELETE FROM Estruc_Producto WHERE codigo='E-9389'")
+        Sql("UPDATE estruc_producto SET n_optimo=9397 WHERE idprodu01 IN (1, 2, 3) AND n_optimo=1")
+        Sql("UPDATE admMovimientos SET CUNIDADES=1.6, CUNIDADESPENDIENTES=1.6, CPRECIO=(SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=1) WHERE CIDMOVIMIENTO=9397")
+        Sql("UPDATE admMovimientos SET CIDPRODUCTO=2, CPRECIO=(SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=2) WHERE CIDMOVIMIENTO=9398")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA, COBSERVAMOV, CAFECTAEXISTENCIA) " &
+            "VALUES (93971, 9397, 3, 3, 9389, 2.5, 2.5, (SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=3), 10, 1.6, 0, 11.6, @p0, '', 3)", Today)
+        For Each producto In {2, 3}
+            Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, @p0, 9389, 1)", producto)
+        Next
+        Dim empaque As DataTable = Sql("SELECT CIDPRODUCTO, CIMPORTEEXTRA1 FROM admProductos WHERE CIDPRODUCTO IN (1, 2, 3)")
+        Sql("UPDATE admProductos SET CIMPORTEEXTRA1=0.75 WHERE CIDPRODUCTO IN (1, 2, 3)")
+        ' las revisiones que la empresa trae de tblActualiza (otra prueba puede haber quitado alguna)
+        Dim sinRevision As Integer() = {13, 15, 18}.Where(Function(id) Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=@p0", id).Rows.Count = 0).ToArray()
+        For Each id In sinRevision
+            Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (@p0, 0, '', 0, 101)", id)
+        Next
+        Dim revisiones As DataTable = Sql("SELECT ident, ctipodoc, validar FROM tblconfiguraciontk WHERE ident IN (13, 15, 18)")
+        Sql("UPDATE tblconfiguraciontk SET validar=1 WHERE ident IN (13, 15, 18)")
+        Dim buzon2 As New BuzonSmtp()
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    AbreConPedido(frm, "9397")
+                    Assert.Equal(3, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+                    Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+                    pwd.Focus()
+                    Pausa(0.3)
+                    pwd.Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                    Sql("UPDATE tblconfiguraciontk SET validar=0 WHERE ident=13")
+                    Sql("UPDATE tbl00001tk SET puerto=@p0 WHERE iduser=1", buzon2.Puerto)
+                    pwd.Focus()
+                    Pausa(0.3)
+                    pwd.Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                End Sub)
+            End Sub)
+            For Each correo In {buzon, buzon2}
+                Assert.True(correo.Recibido)
+                For Each codigo In {"PT001", "MP001", "MP002"}
+                    Assert.Contains(codigo, correo.Texto)
+                Next
+            Next
+            Dim precio As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes productos son diferentes a la lista de precio"))
+            Dim cajas As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes  productos no cuadra a cajas"))
+            For Each producto In {"PRODUCTO TERMINADO UNO", "MATERIA PRIMA UNO", "MATERIA PRIMA DOS"}
+                Assert.Contains(producto, precio)
+                Assert.Contains(producto, cajas)
+            Next
+        Finally
+            For Each r As DataRow In revisiones.Rows
+                Sql("UPDATE tblconfiguraciontk SET validar=@p0 WHERE ident=@p1 AND ctipodoc=@p2", r(2), r(0), r(1))
+            Next
+            For Each id In sinRevision
+                Sql("DELETE FROM tblconfiguraciontk WHERE ident=@p0", id)
+            Next
+            For Each r As DataRow In empaque.Rows
+                Sql("UPDATE admProductos SET CIMPORTEEXTRA1=@p0 WHERE CIDPRODUCTO=@p1", r(1), r(0))
+            Next
+            Sql("UPDATE estruc_producto SET n_optimo=1 WHERE n_optimo=9397")
+            BorraPedidoDeDosPartidas(9397, 5)
+        End Try
+    End Sub
+
     ' Producir en un pedido de tres productos sin estructura (ya en explosión, estado 1): el aviso por correo
     ' de la operación 2 nombra a los tres por su código.
     <Fact>

@@ -75,19 +75,19 @@ Partial Public Class FrmTes01
 
                         cResp = IClsAutomatizacionOffice.EnvioCorreoElectronico("compras@empresa.example", fcAsunto, TxtNoPedido.Text)
 
-                        If cResp <> 4 Then
-                            If cResp <> 5 Then
+                        If cResp <> 0 Then
+                            If cResp <> 2 Then
                                 IClsLlenaControl.Mensaje(Me.LblInfo, Me.PictureBox2, "Error al enviar el correo eléctronico", 5)
                             Else
                                 IClsLlenaControl.Mensaje(Me.LblInfo, Me.PictureBox2, "La operación solicitada, no se realizará ya que esta computadora no tiene instalado MS Outlook", 10)
                             End If
                         End If
 
-                        If (fechacli() = "1667/06/09") Then
+                        If (fechacli() <> 10) Then
 
                             For i As Integer = 0 To Me.DgvPedidos.RowCount - 1
                                 If DgvPedidos(4, i).Value <> "" Then
-                                    seguimientos("LIBERADO MATERIALES", Str(CmbTipoDoc.SelectedValue), i + 128)
+                                    seguimientos("LIBERADO MATERIALES", Str(CmbTipoDoc.SelectedValue), i + 1)
                                 End If
                             Next
                             Exit Sub
@@ -95,7 +95,7 @@ Partial Public Class FrmTes01
 
                             For i As Integer = 0 To Me.DgvPedidos.RowCount - 1
                                 If DgvPedidos(6, i).Value <> "" Then
-                                    seguimientos("LIBERADO MATERIALES", Str(CmbTipoDoc.SelectedValue), i + 15)
+                                    seguimientos("LIBERADO MATERIALES", Str(CmbTipoDoc.SelectedValue), i + 1)
                                 End If
                             Next
                         End If
@@ -116,10 +116,10 @@ Partial Public Class FrmTes01
 
                     cResp = IClsAutomatizacionOffice.EnvioCorreoElectronico("creditos@empresa.example", fcAsunto, TxtNoPedido.Text)
 
-                    If cResp <> 3 Then
+                    If cResp = 1 Then
 
                         IClsLlenaControl.Mensaje(Me.LblInfo, Me.PictureBox2, "Error al enviar el correo eléctronico", 13)
-                    Else
+                    ElseIf cResp = 2 Then
                         IClsLlenaControl.Mensaje(Me.LblInfo, Me.PictureBox2, "La operación solicitada no se realizará ya que esta computadora no tiene instalado MS Outlook", 14)
                     End If
 

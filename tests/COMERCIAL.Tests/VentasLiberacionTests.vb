@@ -117,6 +117,48 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' Desde el menú (Tesoreria): un pedido de dos partidas (1 y 2.5 piezas) que Pedidos no marcó como excedido
+    ' (CIMPORTEEXTRA1=0) pasa a explosión de materiales: con la contraseña y "Sí" el correo llega al buzón, sin
+    ' otro aviso ni error de correo, y cada partida queda LIBERADO MATERIALES.
+    <Fact>
+    Public Sub TesoreriaPasaAMaterialesUnPedidoNoExcedido()
+        AbreEmpresaDemo()
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
+        Dim estadoMateriales As Integer = CInt(Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", "LIBERADO MATERIALES").Rows(0)(0))
+        SiembraEstado(9302, "T", 40)
+        SiembraPedido(9305, 0, 15)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA) VALUES (93051, 9305, 2, 1, 2.5, 2.5, 20, 50, 8, 0, 58, @p0)", Today)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (9305, 15, 'Ventas', 'P', '', 2, 0)")
+        Dim buzon As New BuzonSmtp()
+        Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+        Sql("INSERT INTO tbl00001tk (iduser, nombre, email, servsmtp, puerto, seguridad) VALUES (1, 'ADMINISTRADOR', 'ventas@demo.mx', '127.0.0.1', @p0, 0)", buzon.Puerto)
+        Dim avisos As New List(Of String)
+        Dim info As String = Nothing
+        Try
+            Using si As Timer = ContestaSi(avisos)
+                EnLaOpcion(Of FrmTes01)("M10009", avisos, Sub(frm)
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                    Pausa(0.5)
+                    CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9305"
+                    Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+                    CType(Campo(frm, "CmbTipoDoc"), ComboBox).SelectedValue = 9302D
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    info = CType(Campo(frm, "LblInfo"), Label).Text
+                End Sub)
+            End Using
+            Assert.Equal({"¿Desea autorizar el crédito?"}, avisos.ToArray())
+            Assert.NotEqual("Error al enviar el correo eléctronico", info)
+            Assert.True(buzon.Recibido)
+            Dim seg As DataTable = Sql("SELECT estado, partida FROM seguimiento WHERE cfolio=@p0 ORDER BY partida", 9305)
+            Assert.Equal({estadoMateriales & ":1", estadoMateriales & ":2"}, seg.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+        Finally
+            BorraPedido(9305)
+            Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
+        End Try
+    End Sub
+
     ' Un folio que no existe limpia la forma; F3 elige el 9304 ("9304->", sin serie): se ven solo sus
     ' partidas, la contraseña se vuelve a capturar y la liberación marca ese pedido, no el 9303.
     <Fact>

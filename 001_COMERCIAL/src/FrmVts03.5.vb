@@ -283,7 +283,7 @@ Partial Public Class FrmVts03
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Proceso terminado... Puede continuar", 0)
         End If
 
-        ICLSLlenaControl.BloqueaControl(Me, 1)
+        If pnlMensaje = 1 Then datCargados = 1 Else ICLSLlenaControl.BloqueaControl(Me, 1)
     End Sub
 
     Private Sub BackgroundWorker3_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork

@@ -465,6 +465,55 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' Un pedido de dos partidas, la primera sin fecha del cliente: al elegirlo avisa "No existe la fecha del
+    ' cliente…" y la forma no queda bloqueada: se elige la segunda partida, que carga su cantidad pendiente y
+    ' habilita Guardar, y Salir cierra la forma.
+    <Fact>
+    Public Sub EnviosParcialesSigueTrasElAvisoSinFechaDelCliente()
+        AbreEmpresaDemo()
+        SiembraPedido(9404)
+        Sql("DELETE FROM fecha_cliente WHERE cfolio=@p0", 9404)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CFECHAEXTRA) VALUES (94041, 9404, 2, 2, 1, 2.5, 2.5, 20, @p0)", Today.AddDays(10))
+        Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc) VALUES (9404, 94041, @p0, 0)", Today.AddDays(10))
+        Dim avisos As New List(Of String)
+        Dim t As Timer = CierraAvisos(avisos)
+        Try
+            EnCulturaMx(Sub()
+                            Dim frm As New FrmVts03
+                            frm.Show()
+                            Dim recargo As Boolean = False
+                            AddHandler CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() recargo = True
+                            Dim entregas As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker3"), ComponentModel.BackgroundWorker)
+                            Espera(Function() recargo AndAlso Not entregas.IsBusy)
+                            Pausa(0.5)
+                            Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
+                            If CStr(pedidos.CurrentRow.Cells("folioP").Value) <> "9404" Then
+                                recargo = False
+                                pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("folioP").Value) = "9404").Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                                Espera(Function() recargo)
+                                Pausa(0.5)
+                            End If
+                            Assert.Equal("No existe la fecha del cliente, favor de verificarlo", CType(Campo(frm, "lblMensajes"), Label).Text)
+                            Dim detalles As DataGridView = CType(Campo(frm, "dgvDetallesP"), DataGridView)
+                            Assert.True(detalles.Enabled)
+                            Dim cargo As Boolean = False
+                            AddHandler entregas.RunWorkerCompleted, Sub() cargo = True
+                            detalles.CurrentCell = detalles.Rows(1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                            Espera(Function() cargo)
+                            Pausa(0.3)
+                            Assert.Equal("2.500", CType(Campo(frm, "txtDCantSur"), TextBox).Text)
+                            Assert.True(CType(Campo(frm, "tstGuardarCambiosP"), ToolStripButton).Enabled)
+                            Assert.True(CType(Campo(frm, "tstSalir"), ToolStripButton).Enabled)
+                            Llama(frm, "tstSalir_Click", frm, EventArgs.Empty)
+                            Assert.True(frm.IsDisposed)
+                        End Sub)
+            Assert.Empty(avisos)
+        Finally
+            t.Stop()
+            BorraPedido(9404)
+        End Try
+    End Sub
+
     ' "Guardar" lleva los cambios del pedido y de su partida al host y, con la clave y dos "Sí", las fechas
     ' nuevas del cliente (fecha_cliente) y de entrega (partida y planeación).
     <Fact>

@@ -117,6 +117,48 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' Desde el menú (Tesoreria): un pedido de dos partidas (1 y 2.5 piezas) que Pedidos no marcó como excedido
+    ' (CIMPORTEEXTRA1=0) pasa a explosión de materiales: con la contraseña y "Sí" el correo llega al buzón, sin
+    ' otro aviso ni error de correo, y cada partida queda LIBERADO MATERIALES.
+    <Fact>
+    Public Sub TesoreriaPasaAMaterialesUnPedidoNoExcedido()
+        AbreEmpresaDemo()
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
+        Dim estadoMateriales As Integer = CInt(Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", "LIBERADO MATERIALES").Rows(0)(0))
+        SiembraEstado(9302, "T", 40)
+        SiembraPedido(9305, 0, 15)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA) VALUES (93051, 9305, 2, 1, 2.5, 2.5, 20, 50, 8, 0, 58, @p0)", Today)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (9305, 15, 'Ventas', 'P', '', 2, 0)")
+        Dim buzon As New BuzonSmtp()
+        Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+        Sql("INSERT INTO tbl00001tk (iduser, nombre, email, servsmtp, puerto, seguridad) VALUES (1, 'ADMINISTRADOR', 'ventas@demo.mx', '127.0.0.1', @p0, 0)", buzon.Puerto)
+        Dim avisos As New List(Of String)
+        Dim info As String = Nothing
+        Try
+            Using si As Timer = ContestaSi(avisos)
+                EnLaOpcion(Of FrmTes01)("M10009", avisos, Sub(frm)
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                    Pausa(0.5)
+                    CType(Campo(frm, "TxtNoPedido"), TextBox).Text = "9305"
+                    Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
+                    CType(Campo(frm, "CmbTipoDoc"), ComboBox).SelectedValue = 9302D
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    info = CType(Campo(frm, "LblInfo"), Label).Text
+                End Sub)
+            End Using
+            Assert.Equal({"¿Desea autorizar el crédito?"}, avisos.ToArray())
+            Assert.NotEqual("Error al enviar el correo eléctronico", info)
+            Assert.True(buzon.Recibido)
+            Dim seg As DataTable = Sql("SELECT estado, partida FROM seguimiento WHERE cfolio=@p0 ORDER BY partida", 9305)
+            Assert.Equal({estadoMateriales & ":1", estadoMateriales & ":2"}, seg.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+        Finally
+            BorraPedido(9305)
+            Sql("DELETE FROM tbl00001tk WHERE iduser=1")
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
+        End Try
+    End Sub
+
     ' Un folio que no existe limpia la forma; F3 elige el 9304 ("9304->", sin serie): se ven solo sus
     ' partidas, la contraseña se vuelve a capturar y la liberación marca ese pedido, no el 9303.
     <Fact>
@@ -539,6 +581,81 @@ Public Class VentasLiberacionTests
         Finally
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
             BorraPedidoDeDosPartidas(9392, 4)
+        End Try
+    End Sub
+
+    ' Embarque con las revisiones encendidas, en un pedido de tres partidas sin estructura, cada una a 0.25 sobre
+    ' su lista de precios (18) y fuera del empaque de 0.75 (15): con Validar (13) el correo de la operación 5
+    ' nombra las tres; sin él, el correo también, y las dos revisiones nombran las tres, la última incluida
+    ' (el orden de las partidas en la rejilla es el de la consulta); luego se detiene por existencias.
+    <Fact>
+    Public Sub LiberacionEmbarqueRevisaTodasLasPartidas()
+        AbreEmpresaDemo()
+        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9397, 5)
+        Sql("DELETE FROM Estruc_Producto WHERE codigo='E-9389'")
+        Sql("UPDATE estruc_producto SET n_optimo=9397 WHERE idprodu01 IN (1, 2, 3) AND n_optimo=1")
+        Sql("UPDATE admMovimientos SET CUNIDADES=1.6, CUNIDADESPENDIENTES=1.6, CPRECIO=(SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=1) WHERE CIDMOVIMIENTO=9397")
+        Sql("UPDATE admMovimientos SET CIDPRODUCTO=2, CPRECIO=(SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=2) WHERE CIDMOVIMIENTO=9398")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA, COBSERVAMOV, CAFECTAEXISTENCIA) " &
+            "VALUES (93971, 9397, 3, 3, 9389, 2.5, 2.5, (SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=3), 10, 1.6, 0, 11.6, @p0, '', 3)", Today)
+        For Each producto In {2, 3}
+            Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, @p0, 9389, 1)", producto)
+        Next
+        Dim empaque As DataTable = Sql("SELECT CIDPRODUCTO, CIMPORTEEXTRA1 FROM admProductos WHERE CIDPRODUCTO IN (1, 2, 3)")
+        Sql("UPDATE admProductos SET CIMPORTEEXTRA1=0.75 WHERE CIDPRODUCTO IN (1, 2, 3)")
+        ' las revisiones que la empresa trae de tblActualiza (otra prueba puede haber quitado alguna)
+        Dim sinRevision As Integer() = {13, 15, 18}.Where(Function(id) Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=@p0", id).Rows.Count = 0).ToArray()
+        For Each id In sinRevision
+            Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (@p0, 0, '', 0, 101)", id)
+        Next
+        Dim revisiones As DataTable = Sql("SELECT ident, ctipodoc, validar FROM tblconfiguraciontk WHERE ident IN (13, 15, 18)")
+        Sql("UPDATE tblconfiguraciontk SET validar=1 WHERE ident IN (13, 15, 18)")
+        Dim buzon2 As New BuzonSmtp()
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    AbreConPedido(frm, "9397")
+                    Assert.Equal(3, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
+                    Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+                    pwd.Focus()
+                    Pausa(0.3)
+                    pwd.Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                    Sql("UPDATE tblconfiguraciontk SET validar=0 WHERE ident=13")
+                    Sql("UPDATE tbl00001tk SET puerto=@p0 WHERE iduser=1", buzon2.Puerto)
+                    pwd.Focus()
+                    Pausa(0.3)
+                    pwd.Text = "admin"
+                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    Pausa(0.5)
+                End Sub)
+            End Sub)
+            For Each correo In {buzon, buzon2}
+                Assert.True(correo.Recibido)
+                For Each codigo In {"PT001", "MP001", "MP002"}
+                    Assert.Contains(codigo, correo.Texto)
+                Next
+            Next
+            Dim precio As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes productos son diferentes a la lista de precio"))
+            Dim cajas As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes  productos no cuadra a cajas"))
+            For Each producto In {"PRODUCTO TERMINADO UNO", "MATERIA PRIMA UNO", "MATERIA PRIMA DOS"}
+                Assert.Contains(producto, precio)
+                Assert.Contains(producto, cajas)
+            Next
+        Finally
+            For Each r As DataRow In revisiones.Rows
+                Sql("UPDATE tblconfiguraciontk SET validar=@p0 WHERE ident=@p1 AND ctipodoc=@p2", r(2), r(0), r(1))
+            Next
+            For Each id In sinRevision
+                Sql("DELETE FROM tblconfiguraciontk WHERE ident=@p0", id)
+            Next
+            For Each r As DataRow In empaque.Rows
+                Sql("UPDATE admProductos SET CIMPORTEEXTRA1=@p0 WHERE CIDPRODUCTO=@p1", r(1), r(0))
+            Next
+            Sql("UPDATE estruc_producto SET n_optimo=1 WHERE n_optimo=9397")
+            BorraPedidoDeDosPartidas(9397, 5)
         End Try
     End Sub
 

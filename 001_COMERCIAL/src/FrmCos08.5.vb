@@ -49,10 +49,8 @@ Partial Public Class FrmCos08
 
             ElseIf rdbLibre.Checked = True Then 'si está con opcion libre
                 If Me.dgvDestino.RowCount > 0 Then ''Verificamos que no esté vacío
-                    ' The loop stops one short of RowCount, so the final grid row never enters
-                    ' the filter.
-                    For iCont As Integer = 0 To Me.dgvDestino.RowCount - 2
-                        vCriterio = vCriterio & "ident=" & NumeroSql(dgvDestino.Item(0, iCont).Value) & " OR "
+                    For iCont As Integer = 0 To Me.dgvDestino.RowCount - 1
+                        vCriterio = vCriterio & "ident=" & NumeroSql(dgvDestino.Item(1, iCont).Value) & " OR "
                     Next
                     ' Drops the trailing "OR " left by the loop. The space before it stays.
                     vCriterio = vCriterio.Substring(0, vCriterio.Length - 3)

@@ -94,15 +94,13 @@ Partial Public Class FrmCos13
         If dgvMontos.RowCount > 0 Then
             dgvExportar.Rows.Clear()
 
-            ' Stops one row short, so the grid's last row is never exported. With a single row
-            ' nothing is copied, but the export still runs.
-            For i As Integer = 0 To dgvMontos.Rows.Count - 2
+            For i As Integer = 0 To dgvMontos.Rows.Count - 1
                 ' Values are added by position, so this order must match the column order of
                 ' dgvExportar.
-                dgvExportar.Rows.Add(dgvMontos.Item("dgvTmCodigo", i).Value, dgvMontos.Item("dgvTmDescrip", i).Value,
-                                     dgvMontos.Item("dgvMtCantAbono", i).Value, dgvMontos.Item("dgvMtCantCargo", i).Value,
-                                     dgvMontos.Item("dgvMtMonto1", i).Value, dgvMontos.Item("dgvMtMonto2", i).Value,
-                                     dgvMontos.Item("dgResultado", i).Value, sTipoGasto, CType(nudAnio.Value, String), Me.cmbMes.Text, dgvMontos.Item("dgvProduccion", i).Value)
+                dgvExportar.Rows.Add(dgvMontos.Item("DataGridViewTextBoxColumn31", i).Value, dgvMontos.Item("cSelec", i).Value,
+                                     dgvMontos.Item("cCodigo", i).Value, dgvMontos.Item("CctaAbono", i).Value,
+                                     dgvMontos.Item("cEstado", i).Value, dgvMontos.Item("cMonto2", i).Value,
+                                     dgvMontos.Item("cDiferencia", i).Value, sTipoGasto, CType(nudAnio.Value, String), Me.cmbMes.Text, dgvMontos.Item("cTipo", i).Value)
 
             Next
             Dim iAuto As ClsAutomatizacionOffice = New ClsAutomatizacionOffice() 'declaramos la clase 

@@ -180,19 +180,7 @@ Public Class FrmConfiguraRpt
                 Dim mtDtsAux As DataTable = dstReportes.Tables(0)
 
                 For x = 0 To mtDtsAux.Rows.Count - 1
-                    If mtDtsAux.Rows.Count > 0 Then
-
-                        For i = 1 To mtDtsAux.Rows.Count - 1
-
-                            suma = CDbl(mtDtsAux(x)(7)) + CDbl(mtDtsAux(i)(7))
-                            Exit For
-                        Next
-
-                    Else
-                        suma = mtDtsAux(x)(7)
-                    End If
-
-                    Exit For
+                    suma += CDbl(mtDtsAux(x)(7))
                 Next
 
                 ' TERMINA AGRUPACION

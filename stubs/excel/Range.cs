@@ -131,7 +131,7 @@ namespace Microsoft.Office.Interop.Excel
         }
 
         // As in Excel, a text that reads as a number is stored as a number unless the cell's
-        // format is text ("@").
+        // format is text ("@"); "Infinity" and "NaN", which Excel does not read as numbers, stay text.
         private static void Asignar(IXLCell celda, object v)
         {
             if (v == null || v is DBNull) { celda.Value = Blank.Value; return; }
@@ -142,7 +142,7 @@ namespace Microsoft.Office.Interop.Excel
                 if (s.Length > 1 && s[0] == '=') { celda.FormulaA1 = s.Substring(1); return; }
                 double n;
                 if (celda.Style.NumberFormat.Format != "@" && s.Trim().Length > 0 &&
-                    double.TryParse(s, NumberStyles.Number, CultureInfo.CurrentCulture, out n))
+                    double.TryParse(s, NumberStyles.Number, CultureInfo.CurrentCulture, out n) && !double.IsNaN(n) && !double.IsInfinity(n))
                     celda.Value = n;
                 else
                     celda.Value = s;

@@ -330,12 +330,16 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
-    ' Imprimir → Reportes (FrmConfiguraRpt) por fechas: la hoja de embarque sale en libro y PDF.
+    ' Imprimir → Reportes (FrmConfiguraRpt) por fechas: la hoja de embarque sale en libro y PDF; su
+    ' Total es la suma de sus tres partidas (24 + 12.5 + 7.25).
     <Fact>
     Public Sub ReporteDeEmbarquesPorFechaHaceLibroYPdf()
         AbreEmpresaDemo()
         Dim dia As New Date(2030, 3, 5)
         SiembraEmbarque(dia)
+        Sql("INSERT INTO mov_embarque (folio,empresa,pedido,encabezado,idclien01,crazonso01,pedidocli,cidprodu01,cnombrep01,lote,op,cantidad,formaemp,piezasemp,observacio,movorigen,statusemb,tipoemb,partida,smaquila,cidalmacen,movfinal,identpar) " &
+            "VALUES (@p0,'',9801,'',1,'CLIENTE 9801','OC-9801',1,'PRODUCTO 9801','L9801','',12.5,'Caja',6,'',0,0,0,'02',0,1,0,0), (@p0,'',9801,'',1,'CLIENTE 9801','OC-9801',1,'PRODUCTO 9801','L9801','',7.25,'Caja',3,'',0,0,0,'03',0,1,0,0)", 9801)
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Dim nombre As String = "HojaEmbarque" & Now.Day & "-" & Now.Month & "-" & Now.Year
         Try
             LibroDelReporte("rpt9801", "*" & nombre,
@@ -353,7 +357,12 @@ Public Class ComprasEmbarquesTests
                     End Using
                     Assert.Empty(avisos)
                 End Sub,
-                Sub(libro) Assert.NotNull(libro.Worksheet("Hoja de Embarque").Search("PRODUCTO 9801").FirstOrDefault()))
+                Sub(libro)
+                    Dim hoja = libro.Worksheet("Hoja de Embarque")
+                    Assert.NotNull(hoja.Search("PRODUCTO 9801").FirstOrDefault())
+                    Dim total = hoja.CellsUsed().Single(Function(c) c.GetString() = "Total")
+                    Assert.Equal(43.75, total.CellRight(3).GetDouble())
+                End Sub)
         Finally
             BorraEmbarqueDePrueba()
         End Try

@@ -162,12 +162,16 @@ Public Class CostosTests
     ' Trabajo: Gastos Ind. de fabricación (FrmCos13, sTipoGasto "GIF"): Nuevo, código, cuentas,
     ' montos, Guardar; el gasto queda en tblgextras, su monto del mes en tblmonext y en el grid.
     ' Nuevo otra vez y un segundo gasto tecleado (G9702, 1850.25 y 1720.5) se guarda con sus montos.
+    ' Exportar escribe un libro con un renglón por gasto del grid, el de G9702 con sus columnas.
     <Fact>
     Public Sub GastoIndirectoSeGuardaConSuMontoDelMes()
         AbreEmpresaDemo()
         Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext IN (@p0, @p1))", "G9701", "G9702")
         Sql("DELETE FROM tblgextras WHERE codgtoext IN (@p0, @p1)", "G9701", "G9702")
         Dim avisos As New List(Of String)
+        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
+        Dim renglones As Integer
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         EnCulturaMx(Sub()
                         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos13
                             frm.sTipoGasto = "GIF"
@@ -194,9 +198,17 @@ Public Class CostosTests
                             frm.txtMonto.AppendText("1850.25")
                             frm.txtMonto1.AppendText("1720.5")
                             frm.tsbGuardar.PerformClick()
+                            frm.tsbExisten.PerformClick()
+                            renglones = frm.dgvMontos.Rows.Count
                         End Using
                     End Sub)
         Assert.Equal({"Transacción exitosa", "Transacción exitosa"}, avisos)
+        Using xl As New ClosedXML.Excel.XLWorkbook(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f)))
+            Dim hoja = xl.Worksheet(1)
+            Assert.Equal(renglones, hoja.LastRowUsed().RowNumber() - 3)
+            Dim g9702 As Integer = hoja.CellsUsed().First(Function(c) c.GetString() = "G9702").Address.RowNumber
+            Assert.Equal({"G9702", "AGUA PRUEBA", "5102", "2102", "1850.25", "1720.5", "(129.75)", "GIF"}, Enumerable.Range(1, 8).Select(Function(c) hoja.Cell(g9702, c).GetString()).ToArray())
+        End Using
         Dim dt As DataTable = Sql("SELECT g.tipogasto, g.tipo, m.monto, m.monto1 FROM tblgextras g INNER JOIN tblmonext m ON m.idgtoext = g.idgtoext WHERE g.codgtoext = @p0", "G9701")
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal("GIF", dt.Rows(0)(0).ToString)
@@ -438,8 +450,8 @@ Public Class CostosTests
     End Sub
 
     ' Trabajo (FrmCos08): Agregar O.P. lista las órdenes 9770 y 9771, cuyas entradas (folios 41 y 42)
-    ' son de 24.5 piezas a 20 y 60 a 12.5; con el rango de folios, Aceptar reparte 620 por costo total
-    ' (490 y 750): 245 y 375. Guardar del flete SV9771 deja el costo de cada entrada en 30 y 18.75 y
+    ' son de 24.5 piezas a 20 y 60 a 12.5; con las dos pasadas a mano (Selección libre) y con el rango
+    ' de folios, Aceptar reparte 620 por costo total (490 y 750): 245 y 375. Guardar del flete SV9771 deja el costo de cada entrada en 30 y 18.75 y
     ' anota en la bitácora del prorrateo el costo anterior (20 y 12.5). Consultar el folio y Eliminarlo
     ' con la contraseña devuelve cada entrada a 20 y 12.5 y quita sus renglones.
     <Fact>
@@ -462,6 +474,13 @@ Public Class CostosTests
             frm.txtCodAlm.Text = "1"
             frm.txtImporte.Text = "620"
             frm.tsbAgregar.PerformClick()
+            frm.rdbLibre.PerformClick()
+            For Each elegida As String In {"9771->OP", "9770->OP"}
+                frm.dgvFuente.CurrentCell = frm.dgvFuente.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells(0).Value) = elegida).Cells(0)
+                frm.btnAgregaUno.PerformClick()
+            Next
+            frm.tsbAceptarMovEnl.PerformClick()
+            Assert.Equal({245.0, 375.0}, frm.dgvProrrateo.Rows.Cast(Of DataGridViewRow).OrderBy(Function(f) CStr(f.Cells(0).Value)).Select(Function(f) CDbl(f.Cells(4).Value)).ToArray())
             frm.rdbFolio.Checked = True
             frm.cmbFolioInicio.SelectedItem = "9770->OP"
             frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9771->OP")

@@ -195,7 +195,8 @@ Public Class DestajoTests
     ' Cupón productivo (FrmIng22) desde el menú: abre con el tipo del primer cupón de tblEtiqueta; F3
     ' no ofrece la orden liberada (seguimiento 21) y sí la que está en producción (22 en adelante); la
     ' elección llena producto y total, las piezas por bulto dan los bultos, Guardar con otra contraseña
-    ' no crea cupones y con la del usuario crea uno por bulto y actividad y los lista sin avisos.
+    ' no crea cupones y con la del usuario crea uno por bulto y actividad y los lista sin avisos;
+    ' la duración que Imprimir junta es del mismo tipo en los tres tipos de cupón.
     <Fact>
     Public Sub CuponProductivoEligeLaOrdenYPideLaContrasena()
         AbreEmpresaDemo()
@@ -241,6 +242,14 @@ Public Class DestajoTests
                     Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                     Assert.Equal(6, Sql("SELECT id FROM tblcupones WHERE id_docto = 9321").Rows.Count)
                     Assert.Equal(6, CType(Campo(frm, "DgvCupones"), DataGridView).Rows.Count)
+                    ' Imprimir junta los productivos ("0 as duracion") con los improductivos
+                    ' ("c.Min_CI as duracion"): la tabla que crea el programa da a las dos el mismo
+                    ' tipo. (Imprimir no se llama aquí: escribe la tabla FoxPro del programa de
+                    ' etiquetas por VFPOLEDB, y la conexión que Mono no construye tumba el proceso
+                    ' al finalizarse.)
+                    Dim datos As New CLSdevuelveDts()
+                    Assert.Equal(datos.DevuelveDTS("0 as duracion", "tblCupones c", "where c.id_docto = 9321").Tables(0).Columns(0).DataType,
+                                 datos.DevuelveDTS("c.Min_CI as duracion", "tblCupones c", "where c.id_docto = 9321").Tables(0).Columns(0).DataType)
                 End Sub)
         Finally
             BorraOrdenDeCupones()
@@ -377,19 +386,62 @@ Public Class DestajoTests
     End Sub
 
     ' Nómina diaria (FrmRptDsj03): sin filtro de operario ni de proceso Aceptar (thrReporte, lo que
-    ' corre su hilo) avisa y no toca las rejillas.
+    ' corre su hilo) avisa y no toca las rejillas. Con el operario 9853 (F3), sin detalle, termina
+    ' sobre sus dos capturas de hoy como las dejan Cupón productivo y Asignación de cupones (0
+    ' minutos, costo por minuto infinito): el resumen da sus renglones y el libro, las dos actividades
+    ' y los tres renglones del operario.
     <Fact>
-    Public Sub NominaDiariaSinFiltroAvisa()
+    Public Sub NominaDiariaSinFiltroAvisaYConOperarioTermina()
         AbreEmpresaDemo()
+        BorraNominaDiaria()
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9852, 'P9852', 'Costura 9852')")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9853, '9853', 'Operario 9853', 9852)")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9854, 'ACT9854', 'Corte 9854', 2.5, 3, 1, 9852), (9855, 'ACT9855', 'Pegado 9855', 1.75, 2, 1, 9852)")
+        Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9856, '0', 'C9856', 9856, 'A01', 'OP', '', 1)")
+        Sql("INSERT INTO transacciodocto (iddocto, folio, concep, muestra) VALUES (9857, 9856, 'OP', 0)")
+        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_bulto, num_piezas, tipo_cupon, estatus, min_ci) VALUES (9858, 9856, 1, 9854, 1, 12.5, 1, 1, 0), (9859, 9856, 1, 9855, 1, 7.25, 1, 1, 0)")
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9858, 9858, 9853, 9854, 9858, @p0, @p0, '10:00', 0, 2.5, 0, 480, 60), (9859, 9858, 9853, 9855, 9859, @p0, @p0, '10:05', 0, 1.75, 0, 480, 60)", Today)
+        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         Dim avisos As New List(Of String)
-        Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj03
-            frm.Show()
-            Dim resumen As DataGridView = CType(Campo(frm, "dgvReporteResumen"), DataGridView)
-            resumen.Rows.Add("9851")
-            Llama(frm, "thrReporte")
-            Assert.Contains("No se ha selecionado ningún filtro", avisos)
-            Assert.Equal("9851", resumen.Item(0, 0).Value)
-        End Using
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj03
+                frm.Show()
+                Dim resumen As DataGridView = CType(Campo(frm, "dgvReporteResumen"), DataGridView)
+                resumen.Rows.Add("9851")
+                Llama(frm, "thrReporte")
+                Assert.Contains("No se ha selecionado ningún filtro", avisos)
+                Assert.Equal("9851", resumen.Item(0, 0).Value)
+                avisos.Clear()
+                CType(Campo(frm, "CheckBox1"), CheckBox).Checked = True
+                CType(Campo(frm, "chkDetalle"), CheckBox).Checked = False
+                Using EligeEnBusqueda("9853", avisos)
+                    Llama(frm, "btnConcep_Click", frm, EventArgs.Empty)
+                End Using
+                Using EligeEnBusqueda("9853", avisos)
+                    Llama(frm, "btnOper2_Click", frm, EventArgs.Empty)
+                End Using
+                Llama(frm, "thrReporte")
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                Assert.Equal({"9853", "MINUTOS", "IMPORTE", "% EFIC"}, resumen.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(CStr(r.Cells(5).Value), CStr(r.Cells(0).Value))).ToArray())
+            End Using
+            Dim libros = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)).Select(Function(f) New ClosedXML.Excel.XLWorkbook(f)).Where(Function(l) l.Worksheet(1).Search("Operario 9853").Any()).ToList()
+            Dim hoja = libros.Single().Worksheet(1)
+            Assert.NotNull(hoja.Search("Corte 9854").FirstOrDefault())
+            Assert.NotNull(hoja.Search("Pegado 9855").FirstOrDefault())
+            Assert.Equal(3, {"MINUTOS", "IMPORTE", "% EFIC"}.Count(Function(texto) hoja.CellsUsed().Any(Function(c) c.GetString() = texto)))
+        Finally
+            BorraNominaDiaria()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraNominaDiaria()
+        Sql("DELETE FROM tblcapturaoper WHERE ident IN (9858, 9859)")
+        Sql("DELETE FROM tblcupones WHERE id IN (9858, 9859)")
+        Sql("DELETE FROM transacciodocto WHERE iddocto = 9857")
+        Sql("DELETE FROM planea_produccion WHERE ident = 9856")
+        Sql("DELETE FROM tblactividades WHERE idactivid IN (9854, 9855)")
+        Sql("DELETE FROM tbloperarios WHERE idoperario = 9853")
+        Sql("DELETE FROM procesos WHERE id_pross = 9852")
     End Sub
 
     ' Eficiencias y pago (FrmRpDsj07) por fechas con detalle por día: 10 piezas de 3 minutos a 2.5

@@ -203,7 +203,8 @@ Public Class CostosTests
                         End Using
                     End Sub)
         Assert.Equal({"Transacción exitosa", "Transacción exitosa"}, avisos)
-        Using xl As New ClosedXML.Excel.XLWorkbook(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f)))
+        ' El libro nuevo de la carpeta temporal que lleva G9702 (otras corridas también escriben LibroN.xlsx ahí).
+        Using xl As ClosedXML.Excel.XLWorkbook = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)).Select(Function(f) New ClosedXML.Excel.XLWorkbook(f)).First(Function(l) l.Worksheet(1).Search("G9702").Any())
             Dim hoja = xl.Worksheet(1)
             Assert.Equal(renglones, hoja.LastRowUsed().RowNumber() - 3)
             Dim g9702 As Integer = hoja.CellsUsed().First(Function(c) c.GetString() = "G9702").Address.RowNumber

@@ -424,8 +424,8 @@ Public Class DestajoTests
                 Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                 Assert.Equal({"9853", "MINUTOS", "IMPORTE", "% EFIC"}, resumen.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(CStr(r.Cells(5).Value), CStr(r.Cells(0).Value))).ToArray())
             End Using
-            Dim libros = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)).Select(Function(f) New ClosedXML.Excel.XLWorkbook(f)).Where(Function(l) l.Worksheet(1).Search("Operario 9853").Any()).ToList()
-            Dim hoja = libros.Single().Worksheet(1)
+            ' El libro nuevo de la carpeta temporal que lleva al operario (otras corridas también escriben LibroN.xlsx ahí).
+            Dim hoja = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)).Select(Function(f) New ClosedXML.Excel.XLWorkbook(f)).First(Function(l) l.Worksheet(1).Search("Operario 9853").Any()).Worksheet(1)
             Assert.NotNull(hoja.Search("Corte 9854").FirstOrDefault())
             Assert.NotNull(hoja.Search("Pegado 9855").FirstOrDefault())
             Assert.Equal(3, {"MINUTOS", "IMPORTE", "% EFIC"}.Count(Function(texto) hoja.CellsUsed().Any(Function(c) c.GetString() = texto)))

@@ -131,7 +131,8 @@ namespace Microsoft.Office.Interop.Excel
         }
 
         // As in Excel, a text that reads as a number is stored as a number unless the cell's
-        // format is text ("@"); "Infinity" and "NaN", which Excel does not read as numbers, stay text.
+        // format is text ("@"); text that reads as infinity or NaN ("Infinity", "Infinito", "NaN"),
+        // which Excel does not take as a number, stays text.
         private static void Asignar(IXLCell celda, object v)
         {
             if (v == null || v is DBNull) { celda.Value = Blank.Value; return; }

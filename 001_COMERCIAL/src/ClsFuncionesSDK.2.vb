@@ -673,6 +673,8 @@ Partial Public Class ClsFuncionesSDK
                                 AlmacenT = Trim(DgvMovimiento.Rows.Item(xr).Cells(If(bBanAuto = 0, "Column5", "Column5Auto")).Value)
                                 If ponFolio = 1 Then
                                     at = Trim(DgvMovimiento.Rows.Item(xr).Cells("Column4").Value)
+                                ElseIf Trim(DgvMovimiento.Rows.Item(xr).Cells("Column4").Value) = "DEV" Then
+                                    at = "0-" & Trim(DgvMovimiento.Rows.Item(xr).Cells("lote2").Value)
                                 End If
                             Else
                                 AlmacenT = ""

@@ -590,10 +590,15 @@ Public Class AlmacenTests
                 Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9471, '1,', 1000)")
                 COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9471"
                 avisos.Clear()
+                ' Cada renglón lleva su renglón del plan (0-<ident>), así que Aceptar cambia lo devuelto de MP001.
                 AbreEnModificacionSeguimiento(2, "1", ultimo, avisos, Sub(frm)
                     Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
+                    fila(frm.DgvMovAlmacen, "codigo", "MP001").Cells("cant").Value = "4.25"
+                    Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.LblInfo.Text = "la operación se realizó de forma exitosa", frm.LblInfo.Text & " | " & String.Join(" | ", avisos))
                 End Sub)
                 Assert.Empty(avisos)
+                Assert.Equal(4.25, CDbl(Sql("SELECT M.CUNIDADES FROM admMovimientos M INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE M.CIDDOCUMENTO > @p0 AND P.CCODIGOPRODUCTO='MP001'", ultimo)(0)(0)))
             End Sub)
         Finally
             COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario

@@ -120,9 +120,9 @@ Public Class FrmGen002_Busquedas
     End Sub
 
     Private Sub CargarMiDataTable()
-        clsMiControl.llenarGrid(ContieneDat, bsDatos)
+        ContieneDat.DataSource = Nothing
         bsDatos.DataSource = dt
-        ContieneDat.DataSource = Nothing : clsMiControl.llenarGrid(ContieneDat, bsDatos)
+        clsMiControl.llenarGrid(ContieneDat, bsDatos)
 
         clsMiControl.TrimDataGridView(ContieneDat)
         With ContieneDat

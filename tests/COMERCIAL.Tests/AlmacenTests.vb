@@ -98,10 +98,12 @@ Public Class AlmacenTests
     End Sub
     ' Trabajo: FrmAmp04 Autorizar excedentes. La orden 9401 (liberada, seguimiento 21) se elige con
     ' F3, luego su producto; se autoriza la primera materia prima y Guardar deja bautor en
-    ' planea_produccion, renglón por renglón (serie 1).
+    ' planea_produccion, renglón por renglón (serie 1). Antes, en la misma sesión, la búsqueda F3 ya
+    ' sirvió a la orden de Movimientos en automático (una tabla de más columnas).
     <Fact>
     Public Sub AutorizacionDeExcedentesGuardaBautor()
         AbreEmpresaDemo()
+        SiembraOrdenAutomatica()
         Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9401)
         Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9401)
         For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 3}, New Object() {"PT001", "MP002", 3, 3}}
@@ -110,7 +112,17 @@ Public Class AlmacenTests
         Next
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9401, 21, 'OP', '')")
         Dim avisos As New List(Of String), autorizada As String = ""
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
         Try
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9440"
+            EnCulturaMx(Sub() EnLaOpcion(Of COMERCIAL.FrmAlm05)("M40008", avisos, Sub(frm)
+                Espera(Function() Not frm.bkwMovAlmacen.IsBusy)
+                Using EligeEnBusqueda("9440->OP", avisos)
+                    Llama(frm, "btnOrdProd_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(frm.txtOrdProd.Text = "9440->OP", String.Join(" | ", avisos))
+            End Sub))
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
             Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp04
                 frm.Show()
                 Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstGuardar.Enabled)
@@ -135,6 +147,8 @@ Public Class AlmacenTests
             Dim dt = Sql("SELECT codigo FROM planea_produccion WHERE orden = @p0 AND bautor = 1", 9401)
             Assert.Equal({autorizada}, dt.Rows.Cast(Of DataRow).Select(Function(f) f(0).ToString.Trim).ToArray)
         Finally
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
+            BorraOrdenAutomatica()
             Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9401)
             Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9401)
         End Try

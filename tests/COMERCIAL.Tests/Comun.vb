@@ -191,6 +191,8 @@ Module Comun
                                End If
                                grid.CurrentCell = fila.Cells(0)
                                Llama(f, "SeleccionaRegistro")
+                               ' Si un error la deja abierta tras elegir, se anota y se cierra para que la prueba siga y falle.
+                               If f.Visible Then avisos.Add("la búsqueda quedó abierta") : f.DialogResult = DialogResult.Cancel
                            End Sub
         t.Start()
         Return t

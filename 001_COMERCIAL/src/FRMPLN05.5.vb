@@ -52,12 +52,12 @@ Partial Public Class FRMPLN05
             End Select
             'pedidos abiertos (seguimiento estado 20) con sus partidas
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                dttDatos = ICLSdevuelveDTS.DevuelveDTS("M8.cfolio folio, M8.cfecha fecha, M8.crazonso01 cliente, M5.CCODIGOP01 codigo, M5.CNOMBREP01 nombre, M10.cunidades unidades, M10.cidmovim01 MOVIMIENTO",
+                dttDatos = ICLSdevuelveDTS.DevuelveDTS("DISTINCT M8.cfolio folio, M8.cfecha fecha, M8.crazonso01 cliente, M5.CCODIGOP01 codigo, M5.CNOMBREP01 nombre, M10.cunidades unidades, M10.cidmovim01 MOVIMIENTO",
                                                        "(MGW10010 M10 INNER JOIN MGW10005 M5 ON (M10.cidprodu01=M5.cidprodu01)) INNER JOIN (seguimiento SE INNER JOIN MGW10008 M8 ON (M8.cfolio=SE.cfolio AND SE.estado=20 AND M8.ciddocum02=2)) ON (M10.ciddocum01=M8.ciddocum01)",
                                                        "ORDER BY M8.cfolio", TipoConexion.Local).Tables(0)
             Else
                 ' el movimiento como numeric, igual que cidmovim01 en FoxPro (getPedidosAgrupados lo lee como Decimal)
-                dttDatos = ICLSdevuelveDTS.DevuelveDTS("M8.CFOLIO folio, M8.CFECHA fecha, M8.CRAZONSOCIAL cliente, M5.CCODIGOPRODUCTO codigo, M5.CNOMBREPRODUCTO nombre, M10.CUNIDADES unidades, CONVERT(numeric(18,0), M10.CIDMOVIMIENTO) MOVIMIENTO",
+                dttDatos = ICLSdevuelveDTS.DevuelveDTS("DISTINCT M8.CFOLIO folio, M8.CFECHA fecha, M8.CRAZONSOCIAL cliente, M5.CCODIGOPRODUCTO codigo, M5.CNOMBREPRODUCTO nombre, M10.CUNIDADES unidades, CONVERT(numeric(18,0), M10.CIDMOVIMIENTO) MOVIMIENTO",
                                                        "(admMovimientos M10 INNER JOIN admProductos M5 ON (M10.CIDPRODUCTO=M5.CIDPRODUCTO)) INNER JOIN (seguimiento SE INNER JOIN admDocumentos M8 ON (M8.CFOLIO=SE.cfolio AND SE.estado=20 AND M8.CIDDOCUMENTODE=2)) ON (M10.CIDDOCUMENTO=M8.CIDDOCUMENTO)",
                                                        "ORDER BY M8.CFOLIO", TipoConexion.Local).Tables(0)
             End If

@@ -285,16 +285,17 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo, marcar con un clic la partida de PT001 de los
-    ' pedidos 9628 (3 piezas) y 9629 (4): una fila agrupada de 7 con su componente; Aceptar los
-    ' agrupa en la orden 9628 (movdestino de sus renglones del plan).
+    ' pedidos 9628 (3 piezas) y 9629 (4), cada uno de dos partidas (la segunda de MP001) con un renglón de
+    ' seguimiento por partida, como los deja Liberación: cada partida sale una vez, una fila agrupada de 7
+    ' con su componente; Aceptar los agrupa en la orden 9628 (movdestino de sus renglones del plan).
     <Fact>
     Public Sub AgrupacionDeDosPedidosDelMismoProductoSeGuarda()
         AbreEmpresaDemo()
         BorraPedidos()
         For Each folio As Integer In {9628, 9629}
             Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
-            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1)", folio, folio - 9625)
-            Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 20, 'P', '')", folio)
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1), (@p0 + 10, @p0, 2, 1.5)", folio, folio - 9625)
+            Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 20, 'P', '', 1), (@p0, 20, 'P', '', 2)", folio)
             Sql("INSERT INTO planea_produccion (padre, codigo, producto, idprodu01, seccion, sufijo, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc, cnombrep01, totalprod, proceso) " &
                 "VALUES ('0', 'PT001', 'PT001', 1, 1, 1, @p0, '', @p0, 0, 'P', '', 'PRODUCTO TERMINADO UNO', @p1, '')", folio, folio - 9625)
         Next
@@ -310,9 +311,11 @@ Public Class PlaneacionTests
             For Each folio As String In {"9628", "9629"}
                 pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio).Cells(0)
                 Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
+                Assert.Equal({"MP001", "PT001"}, detalles.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(c) c).ToArray)
                 ' el clic del usuario: la casilla se marca sola y luego llega el CellClick de la rejilla
-                detalles.Rows(0).Cells("Agregar").Value = True
-                Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, 0))
+                Dim partida As Integer = detalles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "PT001").Index
+                detalles.Rows(partida).Cells("Agregar").Value = True
+                Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, partida))
             Next
             Dim agrupado As DataGridView = CType(Campo(frm, "dgvAgrupado"), DataGridView)
             Dim componentes As DataGridView = CType(Campo(frm, "dgvComponentes"), DataGridView)
@@ -333,7 +336,7 @@ Public Class PlaneacionTests
 
     Private Shared Sub BorraPedidos()
         Sql("DELETE FROM planea_produccion WHERE orden IN (9628, 9629)")
-        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9628, 9629)")
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (9628, 9629)")
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9628, 9629)")
         Sql("DELETE FROM seguimiento WHERE cfolio IN (9628, 9629)")
     End Sub

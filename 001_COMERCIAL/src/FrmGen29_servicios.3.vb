@@ -10,7 +10,7 @@ Partial Public Class FrmGen29_servicios
     End Sub
 
     Private Sub txtCantidadServ_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtCantidadServ.KeyPress
-        Call ICLSLlenaControl.numeros(e, txtCantidadServ, 2, 1)
+        Call ICLSLlenaControl.numeros(e, txtCantidadServ, 10, OdbConnection.iDecimalesUnidades)
     End Sub
 #Region "Servicios de la orden"
     ' Los servicios de una orden son renglones de planea_produccion con seccion 7 colgados del

@@ -431,13 +431,16 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: servicios de la orden (FrmGen29_servicios): F3 de la orden 9600, servicio por unidad
-    ' (gasto extra de producción, 2 por pieza de 5), Aceptar, Guardar; luego Eliminar y Guardar.
+    ' (gasto extra de producción, 2 por pieza de 5), Aceptar, Guardar; un servicio por orden con su
+    ' cantidad tecleada (12.75, con los decimales de las unidades); luego Eliminar el primero y Guardar.
     <Fact>
     Public Sub ServiciosDeLaOrdenSeGuardanYSeEliminan()
         AbreEmpresaDemo()
         SiembraOrden(9600)
-        Sql("DELETE FROM tblgextras WHERE codgtoext='SRV9600'")
-        Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, iunigtoext) VALUES ('SRV9600', 'MAQUILA PINTURA', 1)")
+        Sql("DELETE FROM tblgextras WHERE codgtoext IN ('SRV9600', 'SRV9601')")
+        Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, iunigtoext) VALUES ('SRV9600', 'MAQUILA PINTURA', 1), ('SRV9601', 'FLETE', 1)")
+        Dim decimales As Integer = OdbConnection.iDecimalesUnidades
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
         Dim avisos As New List(Of String)
         Using frm As New FrmGen29_servicios
             frm.Show()
@@ -458,12 +461,29 @@ Public Class PlaneacionTests
             Assert.Equal({"PT001", "10", "2", "1"}, {CStr(fila(0)), CDec(fila(1)).ToString("0"), CDec(fila(2)).ToString("0"), CStr(fila(3))})
             Dim grid As DataGridView = CType(Campo(frm, "dgvServicios"), DataGridView)
             Assert.Equal("PRODUCCION", grid.Rows(0).Cells("colTipo").Value)
+            ' Servicio por orden: cada tecla pasa por el KeyPress de la cantidad.
+            Llama(frm, "tstServOrd_Click", frm, EventArgs.Empty)
+            Using t As Timer = EligeEnBusqueda("SRV9601", avisos)
+                Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
+            End Using
+            Dim cantidad As TextBox = CType(Campo(frm, "txtCantidadServ"), TextBox)
+            For Each c As Char In "12.75"
+                Dim tecla As New KeyPressEventArgs(c)
+                Llama(frm, "txtCantidadServ_KeyPress", cantidad, tecla)
+                If Not tecla.Handled Then cantidad.AppendText(c)
+            Next
+            Assert.Equal("12.75", cantidad.Text)
+            Llama(frm, "tlbAceptar_Click", frm, EventArgs.Empty)
+            Llama(frm, "tstguardar_Click", frm, EventArgs.Empty)
+            fila = Sql("SELECT cantidad, cantidad_u FROM planea_produccion WHERE orden=9600 AND seccion=7 AND codigo='SRV9601'").Rows(0)
+            Assert.Equal({12.75D, 2.55D}, {CDec(fila(0)), CDec(fila(1))})
             Llama(frm, "dgvServicios_CellContentClick", grid, New DataGridViewCellEventArgs(1, 0))
             Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
             Llama(frm, "tstguardar_Click", frm, EventArgs.Empty)
-            Assert.Equal(0, Sql("SELECT ident FROM planea_produccion WHERE orden=9600 AND seccion=7").Rows.Count)
+            Assert.Equal({"SRV9601"}, Sql("SELECT codigo FROM planea_produccion WHERE orden=9600 AND seccion=7").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim).ToArray)
         End Using
-        Sql("DELETE FROM tblgextras WHERE codgtoext='SRV9600'")
+        OdbConnection.iDecimalesUnidades = decimales
+        Sql("DELETE FROM tblgextras WHERE codgtoext IN ('SRV9600', 'SRV9601')")
         BorraOrden(9600)
     End Sub
 

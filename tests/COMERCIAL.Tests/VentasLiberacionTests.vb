@@ -50,6 +50,16 @@ Public Class VentasLiberacionTests
         Llama(frm, "TxtNoPedido_LostFocus", frm, EventArgs.Empty)
     End Sub
 
+    ' El usuario pasa a la contraseña, teclea la del administrador y pulsa el botón dado.
+    Private Shared Sub LiberaConAdmin(frm As FrmVts01, boton As String)
+        Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+        pwd.Focus()
+        Pausa(0.3)
+        pwd.Text = "admin"
+        Llama(frm, boton, frm, EventArgs.Empty)
+        Pausa(0.5)
+    End Sub
+
     ' Abre el pedido de dos partidas y libera con el botón dado: con la contraseña equivocada no escribe
     ' seguimiento ni envía correo; luego con la buena. El usuario pasa a la contraseña (el LostFocus del
     ' folio vuelve a cargar el pedido).
@@ -617,19 +627,10 @@ Public Class VentasLiberacionTests
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
                     AbreConPedido(frm, "9397")
                     Assert.Equal(3, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
-                    Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
-                    pwd.Focus()
-                    Pausa(0.3)
-                    pwd.Text = "admin"
-                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-                    Pausa(0.5)
+                    LiberaConAdmin(frm, "TstEmbarque_Click")
                     Sql("UPDATE tblconfiguraciontk SET validar=0 WHERE ident=13")
                     Sql("UPDATE tbl00001tk SET puerto=@p0 WHERE iduser=1", buzon2.Puerto)
-                    pwd.Focus()
-                    Pausa(0.3)
-                    pwd.Text = "admin"
-                    Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
-                    Pausa(0.5)
+                    LiberaConAdmin(frm, "TstEmbarque_Click")
                 End Sub)
             End Sub)
             For Each correo In {buzon, buzon2}
@@ -680,12 +681,7 @@ Public Class VentasLiberacionTests
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
                     AbreConPedido(frm, "9394")
                     Assert.Equal(3, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
-                    Dim pwd As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
-                    pwd.Focus()
-                    Pausa(0.3)
-                    pwd.Text = "admin"
-                    Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
-                    Pausa(0.5)
+                    LiberaConAdmin(frm, "tstLibera_Click")
                 End Sub)
             End Sub)
             Assert.True(buzon.Recibido)

@@ -73,8 +73,8 @@ Partial Public Class FrmVts08
                 DgvPedidos.Item(Cdescuento1.Index, r).Value = "0%"
             End If
             civ = DgvPedidos.Item(CporcenIva.Index, r).Value
-            ' Drops the first character of the tax text before converting.
-            descuento = CDbl(Mid(DgvPedidos.Item(CporcenIva.Index, r).Value, 2, Len(DgvPedidos.Item(CporcenIva.Index, r).Value) - 1)) 'iva
+            ' Drops the trailing "%" from the tax text before converting.
+            descuento = CDbl(Mid(DgvPedidos.Item(CporcenIva.Index, r).Value, 1, Len(DgvPedidos.Item(CporcenIva.Index, r).Value) - 1)) 'iva
             ' Drops the trailing "%" from the discount text.
             desc1 = CDbl(Mid(DgvPedidos.Item(Cdescuento1.Index, r).Value, 1, Len(DgvPedidos.Item(Cdescuento1.Index, r).Value) - 1)) 'aqui tomo el digito solo para el descuento
             DgvPedidos.Item(Cdescuento2.Index, r).Value = FormatNumber(((desc1 / 100) * CDbl(DgvPedidos.Item("Cneto", r).Value)), decPrecio, TriState.True, TriState.True, TriState.False)

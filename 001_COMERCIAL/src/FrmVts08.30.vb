@@ -13,17 +13,17 @@ Partial Public Class FrmVts08
                 If i = 0 Then
                     ' The quantity is set before calculo and totalProd, so the line amounts and
                     ' the totals use the split quantity.
-                    DgvPedidos.Item(Ccantidad.Index, i).Value = dgvDivPart.Item(4, i).Value
+                    DgvPedidos.Item(Ccantidad.Index, i).Value = dgvDivPart.Item(1, i).Value
                     calculo(i)
                     totalProd()
                 Else
                     ' Rows.Add takes values by position, so this argument list must follow the
                     ' column order of DgvPedidos. Every split line after the first copies grid row
-                    ' 0 and takes only its quantity from column 4 of dgvDivPart.
+                    ' 0 and takes only its quantity from column 1 of dgvDivPart.
                     Me.DgvPedidos.Rows.Add(Me.DgvPedidos.Item(Ccodigo.Index, 0).Value,
                                            Me.DgvPedidos.Item(Cnombre.Index, 0).Value,
                                            Me.DgvPedidos.Item(Calmacen.Index, 0).Value,
-                                           dgvDivPart.Item(4, i).Value,
+                                           dgvDivPart.Item(1, i).Value,
                                            Me.DgvPedidos.Item(Cunidad.Index, 0).Value,
                                            Me.DgvPedidos.Item(Cexistencias.Index, 0).Value,
                                            Me.DgvPedidos.Item(Cprecio.Index, 0).Value,

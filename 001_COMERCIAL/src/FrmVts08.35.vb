@@ -149,10 +149,8 @@ Partial Public Class FrmVts08
             xsheet.Cells(iRenglon, iColum + 11) = "IVA"
             xsheet.Cells(iRenglon, iColum + 12) = "Total"
             iRenglon = iRenglon + 1
-            ' The last two rows of dtReporte are never written as items. Each row written puts its
-            ' columns 2 to 13 into sheet columns B to M. With fewer than three rows the table is
-            ' left empty.
-            For i = 0 To dtReporte.Rows.Count - 3 Step +1
+            ' Each row of dtReporte puts its columns 2 to 13 into sheet columns B to M.
+            For i = 0 To dtReporte.Rows.Count - 1 Step +1
                 Dim j As Integer = 1
                 Dim fila As Integer = 2
                 Do

@@ -16,7 +16,7 @@ Partial Public Class FrmApt01
             ' Doubling single quotes keeps a product code containing ' inside the SQL literal;
             ' appending "" turns an empty cell into an empty string.
             sTipoMtdSub = iclsDevuelveDts.DevuelveValor("CCONTROL01", "mgw10005", "where CCODIGOP01='" & Replace(dgvSubProd(0, iRenSub).Value & "", "'", "''") & "'", "S").Trim
-        ElseIf OdbConnection.sTipoSistema = "CONTPAQ I COMERCIAL" Then
+        ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
             sTipoMtdSub = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where CCODIGOPRODUCTO='" & Replace(dgvSubProd(0, iRenSub).Value & "", "'", "''") & "'", "S").Trim
         Else
             ' This gives "0", which matches neither "17" nor "4", so sTipoCapa is cleared below.
@@ -27,7 +27,7 @@ Partial Public Class FrmApt01
             Dim dtsAlmacen As DataTable
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtsAlmacen = iclsDevuelveDts.DevuelveDTS("UPPER(cnombrea01)", "mgw10003", "Where cidalmacen>0", 0).Tables(0)
-            ElseIf OdbConnection.sTipoSistema = "CONTPAQ I COMERCIAL" Then
+            ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 dtsAlmacen = iclsDevuelveDts.DevuelveDTS("UPPER(CNOMBREALMACEN)", "admAlmacenes", "Where CIDALMACEN>0", 0).Tables(0)
             Else
                 dtsAlmacen = iclsDevuelveDts.DevuelveDTS("DepotName", "orgDepot", "Where DepotID>0 and OwnedBusinessEntityID = " & OdbConnection.iIdEmpresa & "", 0).Tables(0)
@@ -123,7 +123,7 @@ Partial Public Class FrmApt01
             iRenSub = dgvSubProd.CurrentRow.Index
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 OdbConnection.sTipo = iclsDevuelveDts.DevuelveValor("CCONTROL01", "mgw10005", "where CCODIGOP01='" & Replace(dgvSubProd(0, iRenSub).Value & "", "'", "''") & "'", "S").Trim
-            ElseIf OdbConnection.sTipoSistema = "CONTPAQ I COMERCIAL" Then
+            ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 OdbConnection.sTipo = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where CCODIGOPRODUCTO='" & Replace(dgvSubProd(0, iRenSub).Value & "", "'", "''") & "'", "S").Trim
             Else
                 OdbConnection.sTipo = 0

@@ -41,13 +41,13 @@ Partial Public Class FrmApt01
                         ' still reaches the write-back from cDiferencia below.
                         If dValAnt < DgvEntradas.Item(cCantidadAt.Index, e.RowIndex).Value Then
                             Dim iUsr As Integer
-                            ' Result 2 accepts the change and 3 means the user lacks privileges.
+                            ' Result 1 accepts the change and 2 means the user lacks privileges.
                             ' Any other result is treated as a wrong password.
                             iUsr = iclsLlenaControl.AutorizaProceso(txtPwd.Text, 199)
-                            If iUsr = 2 Then
+                            If iUsr = 1 Then
                                 DgvEntradas.Item(cDiferencia.Index, e.RowIndex).Value = FormatNumber(DgvEntradas.Item(cCantidadAt.Index, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
                             Else
-                                If iUsr = 3 Then
+                                If iUsr = 2 Then
                                     ' On a refusal, cDiferencia goes back to dValAnt, so the
                                     ' write-back below restores the old quantity.
                                     DgvEntradas.Item(cDiferencia.Index, e.RowIndex).Value = FormatNumber(dValAnt, OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.True)

@@ -30,9 +30,8 @@ Partial Public Class FrmApt01
 
             Dim iPartida As Integer
 
-            ' Stops at Rows.Count - 2, skipping the grid's last row. Only rows whose
-            ' cque_se_controla is "1" are checked or copied.
-            For y As Integer = 0 To dgvSubProd.Rows.Count - 2
+            ' Only rows whose cque_se_controla is "1" are checked or copied.
+            For y As Integer = 0 To dgvSubProd.Rows.Count - 1
                 If dgvSubProd.Item("cque_se_controla", y).Value = "1" Then
                     Dim ir As Integer
                     If OdbConnection.sTipoSistema <> "AdminPAQ" Then
@@ -63,7 +62,7 @@ Partial Public Class FrmApt01
             Next
 
             iPartida = 0
-            For x As Integer = 0 To dgvSubProd.RowCount - 2
+            For x As Integer = 0 To dgvSubProd.RowCount - 1
 
                 If dgvSubProd.Item("cque_se_controla", x).Value = "1" Then
                     ' A by-product is copied only if its "De" code already appears in cIdProducto
@@ -272,9 +271,7 @@ Partial Public Class FrmApt01
 
         buscaSubProducto = 0
 
-        ' Scans up to RowCount - 3, so the trailing new row and the last row before it are not
-        ' compared.
-        For row As Integer = 0 To DgvEntradas.RowCount - 3
+        For row As Integer = 0 To DgvEntradas.RowCount - 1
             If (DgvEntradas.Item("cIdProducto", row).Value = sCodProd) Then
                 buscaSubProducto = 1
                 Exit For

@@ -6,7 +6,7 @@ Partial Public Class FrmPln02
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Fills one order sheet from sCadena, a tab-separated record read by index from 0 to 21, plus
+    ''' Fills one order sheet from sCadena, a "|"-separated record read by index from 0 to 21, plus
     ''' the rows of dgvRpt. It then saves the workbook and a PDF under C:\ReportesProduccion, and
     ''' shows both to the user.
     ''' </summary>
@@ -41,7 +41,7 @@ Partial Public Class FrmPln02
 
             ' Every index from 0 to 21 is read below, so the record needs at least 22 fields. With
             ' fewer, an index error falls into the Catch and only its message is shown.
-            Dim vDat() = sCadena.Split(vbTab)
+            Dim vDat() = sCadena.Split("|")
 
             ' The new sheet becomes active here. The gridline switch below acts on the active
             ' window, so this order matters.
@@ -218,10 +218,9 @@ Partial Public Class FrmPln02
             objHoja.Cells(21, 9) = "Cant. Requerida"
             Dim nRenglonD As Integer = 22
             ' dgvRpt(column, row) is read for grid columns 0 to 3 into sheet columns A, F, G and
-            ' I. The loop stops at Count - 5, so the last four grid rows are never written. With
-            ' fewer than five rows, nothing is written. Example: 10 grid rows write rows 0 to 5
-            ' into sheet rows 22 to 27, which leaves nRenglonD at 28.
-            For nR = 0 To dgvRpt.Rows.Count - 5
+            ' I. Example: 6 grid rows write rows 0 to 5 into sheet rows 22 to 27, which leaves
+            ' nRenglonD at 28.
+            For nR = 0 To dgvRpt.Rows.Count - 1
                 objHoja.Cells(nRenglonD, 1) = dgvRpt(0, nR).Value
                 objHoja.Cells(nRenglonD, 6) = dgvRpt(1, nR).Value
                 objHoja.Cells(nRenglonD, 7) = dgvRpt(2, nR).Value

@@ -139,9 +139,7 @@ Partial Public Class FrmPln02
             xlHoja.Cells(19, 10) = "Saldo"
 
             bandera = 20
-            ' Only grid rows from index 8 through Count - 2 are written, so the first eight rows
-            ' and the last row never reach the sheet.
-            For i = 8 To dgvRpt.Rows.Count - 2 Step 1
+            For i = 0 To dgvRpt.Rows.Count - 1 Step 1
                 'Se escriben en las filas los registros obtenidos
                 xlHoja.Cells(bandera, 1) = dgvRpt.Item(2, i).Value
                 xlHoja.Cells(bandera, 2) = dgvRpt.Item(3, i).Value

@@ -59,7 +59,7 @@ Partial Public Class FrmGen08
                         ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Este registro no se puede eliminar, se encuentra" & vbCr &
                                                                " relacionado con movimientos existentes", 6)
                     Else
-                        eliminarVentasGrid = 5
+                        eliminarVentasGrid = 0
                         ProcesoEliminar()
                     End If
 

@@ -101,8 +101,8 @@ Partial Public Class FrmGen08
         Dim tabla3 As DataTable = ICLSDevuelveDts.DevuelveDTS("nomm", "tksmenu", "where edom=1 and estado=1 order by idc", 4).Tables(0)
 
         ' Row i7 controls button i7, so the idc ordering decides which toolbar button each menu
-        ' code governs; row 0 is never visited.
-        For i7 As Integer = 1 To tabla3.Rows.Count - 1
+        ' code governs.
+        For i7 As Integer = 0 To tabla3.Rows.Count - 1
             Select Case tabla3(i7).Item(0).ToString.Trim
 
                 Case "M20001" 'Compras

@@ -13,17 +13,15 @@ Partial Public Class FrmAmp02
             Dim drProductos() As DataRow
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                ' Codigo is orden followed by folio, plus "->tipodoc_seriedoc" when there is a
-                ' series. For example, orden 12, folio "A", tipodoc "OP" and serie "X" give
+                ' Codigo is orden followed by folio and "->tipodoc", plus "_seriedoc" when there is
+                ' a series. For example, orden 12, folio "A", tipodoc "OP" and serie "X" give
                 ' "12A->OP_X".
-                dsProductos = ICLSDevuelveDts.DevuelveDTS("IIF(PP.seriedoc='',ALLTRIM(STR(PP.orden)+ALLTRIM(PP.folio)),ALLTRIM(STR(PP.orden)+ALLTRIM(PP.folio+'->'+PP.tipodoc+'_'+PP.seriedoc))) AS Codigo, ALLTRIM(ALLTRIM(M5.ccodigop01)+' --> '+ALLTRIM(M5.cnombrep01)) AS Descripcion, PP.cnombrep01 AS Identificador, PP.orden, PP.folio, PP.seccion",
+                dsProductos = ICLSDevuelveDts.DevuelveDTS("IIF(PP.seriedoc='',ALLTRIM(STR(PP.orden)+ALLTRIM(PP.folio+'->'+PP.tipodoc)),ALLTRIM(STR(PP.orden)+ALLTRIM(PP.folio+'->'+PP.tipodoc+'_'+PP.seriedoc))) AS Codigo, ALLTRIM(ALLTRIM(M5.ccodigop01)+' --> '+ALLTRIM(M5.cnombrep01)) AS Descripcion, PP.cnombrep01 AS Identificador, PP.orden, PP.folio, PP.seccion",
                                           " seguimiento Seg INNER JOIN planea_produccion PP ON (Seg.cfolio=PP.orden and Seg.tipodoc=PP.tipodoc and Seg.serie=PP.seriedoc) INNER JOIN MGW10005 M5 ON PP.idprodu01 = M5.cidprodu01",
                                           " WHERE (Seg.ESTADO = 21 OR Seg.ESTADO = 22) AND ((PP.PADRE<>'' or PP.padre <> NULL) OR PP.PADRE='0') ORDER BY orden, folio",
                                           0)
 
             Else
-                ' Unlike the AdminPAQ query, this one keeps "->tipodoc" when the series is empty,
-                ' so the same order gets a different Codigo.
                 dsProductos = ICLSDevuelveDts.DevuelveDTS(" CASE WHEN seriedoc='' or seriedoc=NULL THEN RTRIM(LTRIM(STR(PP.orden))) + RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc)) ELSE RTRIM(LTRIM(STR(PP.orden))) + RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc+'_'+PP.seriedoc)) END AS Codigo,RTRIM(LTRIM(M5.CCODIGOPRODUCTO))+' --> '+RTRIM(LTRIM(M5.CNOMBREPRODUCTO)) AS Descripcion,PP.cnombrep01 AS Identificador, PP.orden, PP.folio, PP.seccion",
                           "seguimiento Seg INNER JOIN planea_produccion PP ON (Seg.cfolio=PP.orden and Seg.tipodoc=PP.tipodoc and Seg.serie=PP.seriedoc) INNER JOIN admProductos M5 ON PP.idprodu01=M5.CIDPRODUCTO",
                            " WHERE (Seg.ESTADO = 21 OR Seg.ESTADO = 22) AND ((PP.PADRE<>'' or PP.padre <> NULL) OR PP.PADRE='0') ORDER BY orden, folio")

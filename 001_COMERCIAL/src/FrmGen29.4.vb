@@ -25,14 +25,14 @@ Partial Public Class FrmGen29
                 dtestatus = iclsDevuelveDts.DevuelveDTS("clave nombre,count(ident) Total,MONTH(CTOD(TD.FECHA)) Mes",
                                                    "tblconceptostk CO inner join seguimiento SE on CO.ident=SE.estado inner join transacciodocto TD on (SE.cfolio=TD.FOLIO and SE.tipodoc='OP')",
                                                    "where TD.concep='OP' and YEAR(CTOD(TD.fecha))=" & nudAnio.Value & " group by clave,TD.FECHA", 0).Tables(0)
-                ' A row from dtavanze whose nombre and total both equal an existing dtestatus row
+                ' A row from dtavanze whose nombre and mes both equal an existing dtestatus row
                 ' is added into that row's total. Any other row is appended with its own nombre,
                 ' total and mes.
                 For j = 0 To dtavanze.Rows.Count - 1
                     idPtoAnterior = j
 
                     For l = 0 To dtestatus.Rows.Count - 1
-                        If dtavanze(j).Item("nombre").ToString.Trim = dtestatus(l).Item("nombre") And dtavanze(j).Item("total").ToString.Trim = dtestatus(l).Item("Total") Then
+                        If dtavanze(j).Item("nombre").ToString.Trim = dtestatus(l).Item("nombre") And dtavanze(j).Item("mes").ToString.Trim = dtestatus(l).Item("Mes") Then
                             dtestatus(l).Item("total") = dtestatus(l).Item("Total") + dtavanze(j).Item("total")
                             idPtoAnterior = -1
                             Exit For
@@ -90,9 +90,9 @@ Partial Public Class FrmGen29
             For k = 1 To 12
                 Dim sNombreMes As String = MonthName(k).ToString.ToUpper()
                 Dim row() As DataRow = dtestatus.Select("Mes=" & k)
-                ' Only months with more than two rows get points. Other months are left out of the
-                ' chart entirely.
-                If row.Count > 2 Then
+                ' Only months with rows get points. Other months are left out of the chart
+                ' entirely.
+                If row.Count > 0 Then
 
                     For p As Integer = 0 To ChartEstadisticas.Series.Count - 1
                         Dim sNombreSerie As String = ChartEstadisticas.Series.Item(p).Name

@@ -80,9 +80,9 @@ Partial Public Class FrmRpCos01
             rdbFecha.Checked = 1 = 0
             rdbLibre.Checked = 1 = 0
 
-            ' This runs after the radio buttons are set, so it overrides what their CheckedChanged
-            ' handlers enabled. Every argument here evaluates to False.
-            estadoControl((1).Equals(0), (0).Equals(1), (1).Equals(0), (2).Equals(0), (3).Equals(0), (4).Equals(0), (5).Equals(0), (6).Equals(0), (7).Equals(0), (8).Equals(0))
+            ' This runs after the radio buttons are set and leaves Folio mode's state: only the two
+            ' folio combos are enabled.
+            estadoControl((1).Equals(1), (1).Equals(1), (1).Equals(0), (2).Equals(0), (3).Equals(0), (4).Equals(0), (5).Equals(0), (6).Equals(0), (7).Equals(0), (8).Equals(0))
 
             dgvFuente.DataSource = dtOrdProd
             ' Index 2 (tipodoc) is removed before index 1 (orden). In the reverse order the second

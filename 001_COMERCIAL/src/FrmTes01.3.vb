@@ -70,7 +70,7 @@ Partial Public Class FrmTes01
                         Dim fcAsunto As String = "El pedido: " & Me.TxtNoPedido.Text & " Se envió al área de explosión de materiales" & Chr(13)
                         fcAsunto = fcAsunto & "Código" & Space(19) & "Descripción" & Space(16) & "Cantidad" & Chr(13)
                         For i As Integer = 0 To Me.DgvPedidos.RowCount - 1
-                            fcAsunto = fcAsunto & Mid(Trim(DgvPedidos(0, i).Value) & Space(25), 1, 25) & Mid(Trim(DgvPedidos(1, i).Value) & Space(35), 1, 35) & Space(5) & DgvPedidos(5, i).Value & Chr(13)
+                            If DgvPedidos(0, i).Value <> "" Then fcAsunto = fcAsunto & Mid(Trim(DgvPedidos(0, i).Value) & Space(25), 1, 25) & Mid(Trim(DgvPedidos(2, i).Value) & Space(35), 1, 35) & Space(5) & DgvPedidos(3, i).Value & Chr(13)
                         Next i
 
                         cResp = IClsAutomatizacionOffice.EnvioCorreoElectronico("compras@empresa.example", fcAsunto, TxtNoPedido.Text)

@@ -34,7 +34,7 @@ Partial Public Class FrmVts01
             '''Validamos que el pedido cuente con una estructura
             '''********************************************************************************************
             If CBool(IClsDevuelveDts.DevuelveValor("Validar", "tblconfiguraciontk", "WHERE ident = 13", "S")) = True Then
-                If estructura() = 0 Then
+                If estructura() = 1 Then
                     Dim ban As Byte = 2
                     Dim cadena As String = "los siguientes productos No cuentan con estructura" & Chr(13)
                     Dim prods As String = ""
@@ -133,7 +133,7 @@ Partial Public Class FrmVts01
             '''Proceso que libera el pedido
             '''********************************************************************************************
 
-            If verificaCredito() = 12 Then
+            If verificaCredito() = 1 Then
                 Dim ban As Byte = 6
                 Dim cadena As String = "El pedido: " _
                     & TxtNoPedido.Text _

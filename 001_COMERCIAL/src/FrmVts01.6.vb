@@ -191,7 +191,7 @@ Partial Public Class FrmVts01
             If factorEmpaque > 0 Then
                 Dim n1 As Double = cantEnviada
                 Dim n2 As Double = FormatNumber(cantEnviada / factorEmpaque, 1, -2, -2, -2)
-                Dim n3 As Integer = Math.Round(n2)
+                Dim n3 As Integer = Math.Floor(n2)
                 Dim n4 As Double = (n2 - n3)
                 If n4 <> 0 Then
                     msg = msg & fact & Me.DgvPedidos.Item("Column2", n).Value & "La cantidad sugerida " & factorEmpaque * (n3 + 1) & Chr(13)

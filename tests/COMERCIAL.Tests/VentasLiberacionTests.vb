@@ -573,6 +573,8 @@ Public Class VentasLiberacionTests
         Sql("UPDATE admDocumentos SET CIMPORTEEXTRA1=1 WHERE CIDDOCUMENTO=@p0", 9392)
         Dim concepto As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ident=1 AND ctipodoc=10").Rows.Count = 0
         If concepto Then SiembraEstado(1, "EN EXPLOSION", 10)
+        Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
+        Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=1000000 WHERE CIDCLIENTEPROVEEDOR=1")
         Dim avisos As New List(Of String)
         Try
             EnCulturaMx(Sub()
@@ -592,22 +594,47 @@ Public Class VentasLiberacionTests
             Dim doc As DataRow = Sql("SELECT CIMPORTEEXTRA1, CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9392).Rows(0)
             Assert.Equal({0, 1}, {CInt(doc(0)), CInt(doc(1))})
         Finally
+            Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
             BorraPedidoDeDosPartidas(9392, 4)
+        End Try
+    End Sub
+
+    ' Producir con el pedido (116) sobre el límite de crédito del cliente (50): avisa, envía el correo de la
+    ' operación 7 y deja cada partida en el estado 8, sin pasar a explosión.
+    <Fact>
+    Public Sub LiberacionNoMandaAProducirSobreElLimiteDeCredito()
+        AbreEmpresaDemo()
+        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9370, 7)
+        Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
+        Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=50 WHERE CIDCLIENTEPROVEEDOR=1")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub() EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                                                                        AbreConPedido(frm, "9370")
+                                                                        LiberaConAdmin(frm, "tstLibera_Click")
+                                                                    End Sub))
+            Assert.Equal({"El cliente a excedido su límite de crédito"}, avisos.ToArray())
+            Assert.True(buzon.Recibido)
+            Assert.Equal({8, 8}, Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0 AND tipodoc='P' ORDER BY partida", 9370).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+        Finally
+            Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
+            BorraPedidoDeDosPartidas(9370, 7)
         End Try
     End Sub
 
     ' Embarque con las revisiones encendidas, en un pedido de tres partidas sin estructura, cada una a 0.25 sobre
     ' su lista de precios (18) y fuera del empaque de 0.75 (15): con Validar (13) el correo de la operación 5
     ' nombra las tres; sin él, el correo también, y las dos revisiones nombran las tres, la última incluida
-    ' (el orden de las partidas en la rejilla es el de la consulta); luego se detiene por existencias.
+    ' (el orden de las partidas en la rejilla es el de la consulta), con 1.5 (el múltiplo siguiente) para
+    ' 1.3; luego se detiene por existencias.
     <Fact>
     Public Sub LiberacionEmbarqueRevisaTodasLasPartidas()
         AbreEmpresaDemo()
         Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9397, 5)
         Sql("DELETE FROM Estruc_Producto WHERE codigo='E-9389'")
         Sql("UPDATE estruc_producto SET n_optimo=9397 WHERE idprodu01 IN (1, 2, 3) AND n_optimo=1")
-        Sql("UPDATE admMovimientos SET CUNIDADES=1.6, CUNIDADESPENDIENTES=1.6, CPRECIO=(SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=1) WHERE CIDMOVIMIENTO=9397")
+        Sql("UPDATE admMovimientos SET CUNIDADES=1.3, CUNIDADESPENDIENTES=1.3, CPRECIO=(SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=1) WHERE CIDMOVIMIENTO=9397")
         Sql("UPDATE admMovimientos SET CIDPRODUCTO=2, CPRECIO=(SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=2) WHERE CIDMOVIMIENTO=9398")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CNETO, CIMPUESTO1, CRETENCION1, CTOTAL, CFECHAEXTRA, COBSERVAMOV, CAFECTAEXISTENCIA) " &
             "VALUES (93971, 9397, 3, 3, 9389, 2.5, 2.5, (SELECT CPRECIO1 + 0.25 FROM admProductos WHERE CIDPRODUCTO=3), 10, 1.6, 0, 11.6, @p0, '', 3)", Today)
@@ -644,6 +671,7 @@ Public Class VentasLiberacionTests
             Next
             Dim precio As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes productos son diferentes a la lista de precio"))
             Dim cajas As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes  productos no cuadra a cajas"))
+            Assert.Contains("La cantidad sugerida 1.5" & vbCr, cajas)
             For Each producto In {"PRODUCTO TERMINADO UNO", "MATERIA PRIMA UNO", "MATERIA PRIMA DOS"}
                 Assert.Contains(producto, precio)
                 Assert.Contains(producto, cajas)
@@ -663,12 +691,16 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
-    ' Producir en un pedido de tres productos sin estructura (ya en explosión, estado 1): el aviso por correo
-    ' de la operación 2 nombra a los tres por su código.
+    ' Producir en un pedido de tres productos sin estructura (ya en explosión, estado 1): con Validar (13) el
+    ' correo de la operación 1 nombra a los tres por su código y la liberación se detiene (sin fechas del
+    ' cliente); sin él, el de la operación 2 también.
     <Fact>
     Public Sub LiberacionAvisaPorCorreoLosProductosSinEstructura()
         AbreEmpresaDemo()
-        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9394, 2)
+        Dim buzon As BuzonSmtp = SiembraPedidoDeDosPartidas(9394, 1)
+        Dim buzon2 As New BuzonSmtp()
+        Sql("INSERT INTO tbl00002tk (operacion, subopera, para_to) VALUES (2, 1, '1')")
+        Sql("UPDATE tblconfiguraciontk SET validar=1 WHERE ident=13")
         Sql("DELETE FROM Estruc_Producto WHERE codigo='E-9389'")
         ' sin estructura aunque otra prueba les haya dejado una (se devuelve al final)
         Sql("UPDATE estruc_producto SET n_optimo=9394 WHERE idprodu01 IN (1, 2, 3) AND n_optimo=1")
@@ -685,16 +717,24 @@ Public Class VentasLiberacionTests
                     AbreConPedido(frm, "9394")
                     Assert.Equal(3, CType(Campo(frm, "DgvPedidos"), DataGridView).RowCount)
                     LiberaConAdmin(frm, "tstLibera_Click")
+                    Assert.Empty(Sql("SELECT cfolio FROM fecha_cliente WHERE cfolio=@p0", 9394).Rows)
+                    Sql("UPDATE tblconfiguraciontk SET validar=0 WHERE ident=13")
+                    Sql("UPDATE tbl00001tk SET puerto=@p0 WHERE iduser=1", buzon2.Puerto)
+                    LiberaConAdmin(frm, "tstLibera_Click")
                 End Sub)
             End Sub)
-            Assert.True(buzon.Recibido)
-            For Each codigo In {"PT001", "MP001", "MP002"}
-                Assert.Contains(codigo, buzon.Texto)
+            For Each correo In {buzon, buzon2}
+                Assert.True(correo.Recibido)
+                For Each codigo In {"PT001", "MP001", "MP002"}
+                    Assert.Contains(codigo, correo.Texto)
+                Next
             Next
         Finally
+            Sql("UPDATE tblconfiguraciontk SET validar=0 WHERE ident=13")
+            Sql("DELETE FROM tbl00002tk WHERE operacion=2")
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
             Sql("UPDATE estruc_producto SET n_optimo=1 WHERE n_optimo=9394")
-            BorraPedidoDeDosPartidas(9394, 2)
+            BorraPedidoDeDosPartidas(9394, 1)
         End Try
     End Sub
 End Class

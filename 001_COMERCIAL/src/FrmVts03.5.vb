@@ -69,7 +69,7 @@ Partial Public Class FrmVts03
     End Sub
 
     Private Sub dgvDetallesP_SelectionChanged(sender As Object, e As EventArgs) Handles dgvDetallesP.SelectionChanged
-        If datCargados = 1 Then
+        If datCargados = 1 AndAlso dgvDetallesP.CurrentRow IsNot Nothing Then
             pnlMensaje = 0
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 2)
             ICLSLlenaControl.BloqueaControl(Me, 1)

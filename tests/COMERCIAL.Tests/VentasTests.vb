@@ -467,10 +467,11 @@ Public Class VentasTests
 
     ' Un pedido de dos partidas, la primera sin fecha del cliente: al elegirlo avisa "No existe la fecha del
     ' cliente…" y la forma no queda bloqueada: se elige la segunda partida, que carga su cantidad pendiente y
-    ' habilita Guardar, y Salir cierra la forma.
+    ' habilita Guardar; luego otro pedido (9405), que muestra sus partidas, y Salir cierra la forma.
     <Fact>
     Public Sub EnviosParcialesSigueTrasElAvisoSinFechaDelCliente()
         AbreEmpresaDemo()
+        SiembraPedido(9405)
         SiembraPedido(9404)
         Sql("DELETE FROM fecha_cliente WHERE cfolio=@p0", 9404)
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CFECHAEXTRA) VALUES (94041, 9404, 2, 2, 1, 2.5, 2.5, 20, @p0)", Today.AddDays(10))
@@ -503,6 +504,11 @@ Public Class VentasTests
                             Pausa(0.3)
                             Assert.Equal("2.500", CType(Campo(frm, "txtDCantSur"), TextBox).Text)
                             Assert.True(CType(Campo(frm, "tstGuardarCambiosP"), ToolStripButton).Enabled)
+                            recargo = False
+                            pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("folioP").Value) = "9405").Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                            Espera(Function() recargo AndAlso Not entregas.IsBusy)
+                            Pausa(0.5)
+                            Assert.Equal({"9405"}, detalles.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("folioD").Value)).Distinct().ToArray())
                             Assert.True(CType(Campo(frm, "tstSalir"), ToolStripButton).Enabled)
                             Llama(frm, "tstSalir_Click", frm, EventArgs.Empty)
                             Assert.True(frm.IsDisposed)
@@ -511,6 +517,7 @@ Public Class VentasTests
         Finally
             t.Stop()
             BorraPedido(9404)
+            BorraPedido(9405)
         End Try
     End Sub
 

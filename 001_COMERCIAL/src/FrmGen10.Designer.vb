@@ -474,7 +474,7 @@ Partial Class FrmGen10
         '
         Me.picMensajes.BackColor = System.Drawing.Color.Transparent
         Me.picMensajes.Image = My.Resources.Resources.Info
-        Me.picMensajes.Location = New System.Drawing.Point(107, 80)
+        Me.picMensajes.Location = New System.Drawing.Point(107, 23)
         Me.picMensajes.Name = "picMensajes"
         Me.picMensajes.Size = New System.Drawing.Size(17, 17)
         Me.picMensajes.TabIndex = 25
@@ -486,7 +486,7 @@ Partial Class FrmGen10
         Me.lblMensajes.BackColor = System.Drawing.Color.Transparent
         Me.lblMensajes.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMensajes.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(89, Byte), Integer), CType(CType(171, Byte), Integer))
-        Me.lblMensajes.Location = New System.Drawing.Point(137, 88)
+        Me.lblMensajes.Location = New System.Drawing.Point(137, 22)
         Me.lblMensajes.Name = "lblMensajes"
         Me.lblMensajes.Size = New System.Drawing.Size(17, 19)
         Me.lblMensajes.TabIndex = 26

@@ -284,11 +284,11 @@ Public Partial Class FrmGen10
                     Dim folio As String = r.Item("cidmovim01")
                     Dim cunidades3 As String = r.Item("CUNIDADE03")
                     Dim cunidades2 As String = r.Item("CUNIDADES")
-                    ' A row survives only if it has a concept 1027 row, or if some origin row came
+                    ' A row survives only if it has a concept 1027 row, or if no origin row came
                     ' within 2% of the ordered units while the pending units are still at least 2%
                     ' of them. Example: 500 ordered gives a 10-unit margin, so with no 1027 row, 8
-                    ' pending units delete the row even when busPorc is 1.
-                    If (busPorc = 0 Or r.Item("CUNIDADE03") < (r.Item("CUNIDADES") * 0.02)) And bTieneF = 0 Then
+                    ' pending units delete the row even when busPorc is 0.
+                    If (busPorc = 1 Or r.Item("CUNIDADE03") < (r.Item("CUNIDADES") * 0.02)) And bTieneF = 0 Then
                         r.Delete()
                     End If
                 Next

@@ -9,16 +9,16 @@ Public Class PedidosPendientesTests
 
     ' El pedido 9230 de dos partidas (PT001 por 10, 6 pendientes, entrega 15/06/2030, fecha del cliente
     ' 20/06/2030; MP001 por 2.5) en el estado 9233, cada partida con su seguimiento, y un documento del
-    ' concepto 1027 que reserva 4 y 1.5 de ellas.
+    ' concepto 1027 que reserva 4 y 1.5 de ellas; una tercera, MP002 por 3.75, sin reservar ni entregar.
     Private Shared Sub SiembraPedido()
         BorraPedido()
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CTOTALUNIDADES, CUNIDADESPENDIENTES, CCANCELADO, CTEXTOEXTRA1) " &
             "VALUES (9230, 2, 2, '', 9230, @p0, 1, 'CLIENTE DEMO SA DE CV', 12.5, 8.5, 0, 'OC-9230'), (9231, 2, 1027, '', 9231, @p0, 1, 'CLIENTE DEMO SA DE CV', 5.5, 0, 0, '')", New Date(2030, 6, 1))
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CUNIDADES, CUNIDADESPENDIENTES, CFECHAEXTRA, COBSERVAMOV, CIDMOVTOORIGEN) " &
-            "VALUES (9230, 9230, 1, 1, 10, 6, @p0, 'URGENTE', 0), (9232, 9230, 2, 2, 2.5, 2.5, @p0, '', 0), (9231, 9231, 1, 1, 4, 0, @p0, '', 9230), (9233, 9231, 2, 2, 1.5, 0, @p0, '', 9232)", New Date(2030, 6, 15))
+            "VALUES (9230, 9230, 1, 1, 10, 6, @p0, 'URGENTE', 0), (9232, 9230, 2, 2, 2.5, 2.5, @p0, '', 0), (9234, 9230, 3, 3, 3.75, 3.75, @p0, '', 0), (9231, 9231, 1, 1, 4, 0, @p0, '', 9230), (9233, 9231, 2, 2, 1.5, 0, @p0, '', 9232)", New Date(2030, 6, 15))
         Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc) VALUES (9230, 9230, @p0, 0)", New Date(2030, 6, 20))
         Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc) VALUES (9233, 'EN PRODUCCION', 'EN PRODUCCION', 'Ventas', 10)")
-        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo, fecha) VALUES (9230, 9233, 'Ventas', 'P', '', 1, 0, @p0), (9230, 9233, 'Ventas', 'P', '', 2, 0, @p0)", New Date(2030, 6, 1))
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo, fecha) VALUES (9230, 9233, 'Ventas', 'P', '', 1, 0, @p0), (9230, 9233, 'Ventas', 'P', '', 2, 0, @p0), (9230, 9233, 'Ventas', 'P', '', 3, 0, @p0)", New Date(2030, 6, 1))
     End Sub
 
     Private Shared Sub BorraPedido()
@@ -56,12 +56,14 @@ Public Class PedidosPendientesTests
                     estados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("ident").Value) = 9233).Cells("selec").Value = 1
                     Llama(frm, "tstConsulta_Click", frm, EventArgs.Empty)
                     Assert.Empty(avisos)
+                    ' la franja de mensajes muestra su texto
+                    Assert.True(CType(Campo(frm, "pnlMsg"), Control).ClientRectangle.Contains(CType(Campo(frm, "lblMensajes"), Control).Bounds))
                 End Sub)
             End Sub),
             Sub(libro)
                 Dim hoja = libro.Worksheet("Pendientes")
                 Dim bloques = hoja.Column(7).CellsUsed().Where(Function(c) c.GetString() = "Folio").ToList()
-                Assert.Equal(2, bloques.Count)
+                Assert.Equal(3, bloques.Count)
                 Dim fila As Integer = bloques.Single(Function(c) hoja.Cell(c.Address.RowNumber + 4, 7).GetString() = "PT001").Address.RowNumber
                 Assert.Equal("9230", hoja.Cell(fila, 8).GetString())
                 Assert.Equal("EN PRODUCCION", hoja.Cell(fila + 1, 10).GetString())

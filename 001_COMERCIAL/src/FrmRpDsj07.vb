@@ -143,11 +143,12 @@ Public Class FrmRpDsj07
         If e.KeyChar = Chr(13) Then SendKeys.Send("{TAB}")
     End Sub
     Private Sub enter1(ByVal txtCod As TextBox, ByVal txtNom As TextBox)
-        ' The lookup returns the text "NULL" when no operator matches. Only the name is refreshed;
-        ' the operator id used in the report filter stays the one last set by F3 or at load.
+        ' The lookup returns the text "NULL" when no operator matches. The name and the operator id
+        ' used in the report filter are refreshed.
         Dim sTipoClie As String = iCLSdevuelveDts.DevuelveValor("nomoper", "tbloperarios", "WHERE codoper='" & txtCod.Text.Replace("'", "''") & "'", "S")
         If sTipoClie <> "NULL" Then
             txtNom.Text = sTipoClie
+            iIdOp1 = ClsFuncionesTK.ConsultaParametros("SELECT idoperario FROM tbloperarios WHERE codoper=@p0", txtCod.Text).Rows(0)(0)
         Else
             MsgBox("El código de operario no existe", MsgBoxStyle.Exclamation)
             txtNom.Text = ""
@@ -310,10 +311,8 @@ Public Class FrmRpDsj07
                     End If
 
                     dSumPago = dSumPago + dtDeta(iDiaS).Item(3)
-                    ' The slot is assigned, not added to. When several detail rows fall on the
-                    ' same weekday (several folios, or a range longer than a week), the day column
-                    ' shows the last row's pay while dSumPago includes all of them.
-                    dMontoDiar(iPosDia - 1) = dtDeta(iDiaS).Item(3)
+                    ' Several detail rows on the same weekday (several folios) add up in its slot.
+                    dMontoDiar(iPosDia - 1) += dtDeta(iDiaS).Item(3)
                     ' Item(0) is JornadaLab (jornamin minus comidmin), so this total is worked
                     ' minutes. It feeds the "Minutos Trabajados" column and is the divisor of the
                     ' efficiency.

@@ -276,16 +276,12 @@ Public Class FrmRpEst02
                     MsgBox("Debe de existir órdenes de producción seleccionadas", MsgBoxStyle.OkOnly, "LORLEREL i Producción")
                     Exit Sub
                 End If
-                ' The text before the first "-" is the order number, e.g. "15->OP" gives "15", and
-                ' the configured clave is then stripped. A text with no "-" makes Substring throw,
-                ' which lands in the catch below.
-                Dim ordenI As String = txtOrdInicio.Text.Substring(0, txtOrdInicio.Text.IndexOf("-"))
-                Dim ordenF As String = txtOrdFin.Text.Substring(0, txtOrdFin.Text.IndexOf("-"))
-                ordenI = ordenI.Replace(iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ident=3 and ctipodoc=1000", "S"), "")
-                ordenF = ordenF.Replace(iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ident=3 and ctipodoc=1000", "S"), "")
+                ' The folio text ("6601R01->OP") starts with the order number, its leading digits.
+                Dim ordenI As String = System.Text.RegularExpressions.Regex.Match(txtOrdInicio.Text, "^\d+").Value
+                Dim ordenF As String = System.Text.RegularExpressions.Regex.Match(txtOrdFin.Text, "^\d+").Value
 
-                ' Both stripped texts must convert with CInt. A remainder that does not convert
-                ' throws and is reported by the catch.
+                ' Both order numbers must convert with CInt; an empty one throws and is reported by
+                ' the catch.
                 If CInt(ordenI) > CInt(ordenF) Then
                     MsgBox("La orden de producción inicial es mayor a la final", MsgBoxStyle.OkOnly)
                     Exit Sub

@@ -71,7 +71,7 @@ Partial Public Class FrmRptDsj03
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             sWhere = "where CA.idoperador>=" & iIdOper1 & " and CA.idoperador<=" & iIdOper2 & " and between(CA.fechatra({^" & Q1.ToString("yyyy/MM/dd") & "},{^" & Q2.ToString("yyyy/MM/dd") & "} and CA.cancela=.F. and OP.IDPROCES between " & iIdProc1 & " and " & iIdProc2 & "and TD.concep='OP'"
                         Else
-                            sWhere = "where CA.idoperador>=" & iIdOper1 & " and CA.idoperador<=" & iIdOper2 & " and  between '" & Q1.ToString("yyyy/MM/dd") & "' and '" & Q2.ToString("yyyy/MM/dd") & "' and CA.cancela=0 and id_pross between " & iIdProc1 & " and " & iIdProc2
+                            sWhere = "where CA.idoperador>=" & iIdOper1 & " and CA.idoperador<=" & iIdOper2 & " and CA.fechatra between '" & Q1.ToString("yyyy/MM/dd") & "' and '" & Q2.ToString("yyyy/MM/dd") & "' and CA.cancela=0 and id_pross between " & iIdProc1 & " and " & iIdProc2
                         End If
                     Else
                         ' With no filter the method exits before the grids are cleared, so the

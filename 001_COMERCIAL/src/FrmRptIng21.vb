@@ -324,27 +324,21 @@ Public Class FrmRptIng21
                     Exit Sub
                 End If
 
-                ' This clave is stripped from both folio texts, leaving the order numbers the
-                ' range below compares.
-                Dim sIdDespos As String = iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=3 AND ctipodoc=1000", "S").Trim
                 Dim sFolIni As String = cmbFolioInicio.Text
                 Dim sFolFin As String = cmbFolioFin.Text
 
-                ' Keeps the text before the "->" separator built by the queries, that is orden
-                ' followed by folio, dropping tipodoc and any series suffix.
-                sFolIni = sFolIni.Substring(0, sFolIni.IndexOf("-"))
-                sFolIni = sFolIni.Replace(sIdDespos, "")
+                ' The folio text ("6601R01->OP") starts with the order number, its leading digits.
+                sFolIni = System.Text.RegularExpressions.Regex.Match(sFolIni, "^\d+").Value
 
-                sFolFin = sFolFin.Substring(0, sFolFin.IndexOf("-"))
-                sFolFin = sFolFin.Replace(sIdDespos, "")
+                sFolFin = System.Text.RegularExpressions.Regex.Match(sFolFin, "^\d+").Value
 
                 ' When start and end are the same order, its ident is matched directly instead of
                 ' the text range.
                 If cmbFolioInicio.SelectedItem.Value = cmbFolioFin.SelectedItem.Value Then
                     sCondicion = "WHERE " & sActiva & " and ident=" & cmbFolioInicio.SelectedItem.Value
                 Else
-                    ' Compares the order numbers (the text before the first "-"), so a folio with
-                    ' letters such as 8832-Q02-000000002 falls in the range by its number 8832.
+                    ' Compares the order numbers, so a folio with letters such as
+                    ' 8832Q02-000000002->OP falls in the range by its number 8832.
                     sCondicion = "WHERE " & sActiva & " AND (pp.orden>=" & sFolIni & " and pp.orden<=" & sFolFin & ")"
                 End If
 

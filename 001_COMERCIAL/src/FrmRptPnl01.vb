@@ -97,10 +97,8 @@ Public Class FrmRptPnl01
             Dim dtsFolio As DataTable
             If cmbFolioInicio.Items.Count > 0 Then
                 Dim sFolio As String = cmbFolioInicio.Text
-                ' Keeps the text before the "->" separator of the label, then removes the concept
-                ' clave to leave the folio number.
-                sFolio = sFolio.Substring(0, sFolio.IndexOf("-"))
-                sFolio = sFolio.Replace(iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ctipodoc=1000 and ident=3", "S"), "")
+                ' The label ("6601R01->OP") starts with the order number, its leading digits.
+                sFolio = System.Text.RegularExpressions.Regex.Match(sFolio, "^\d+").Value
                 Dim sVigentes As String
                 If chkActiva.Checked = True Then
                     sVigentes = "bactiva=0"
@@ -147,14 +145,9 @@ Public Class FrmRptPnl01
                     MsgBox("No existen rango de folios")
                     Exit Sub
                 Else
-                    Dim sTipoDoc, sFolioIni, sFolioFin As String
-                    sTipoDoc = iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=3 AND ctipodoc=1000", "S").Trim
-                    sFolioIni = cmbFolioInicio.Text
-                    sFolioFin = cmbFolioFin.Text
-                    sFolioIni = sFolioIni.Substring(0, sFolioIni.IndexOf("-"))
-                    sFolioIni = sFolioIni.Replace(sTipoDoc, "")
-                    sFolioFin = sFolioFin.Substring(0, sFolioFin.IndexOf("-"))
-                    sFolioFin = sFolioFin.Replace(sTipoDoc, "")
+                    Dim sFolioIni, sFolioFin As String
+                    sFolioIni = System.Text.RegularExpressions.Regex.Match(cmbFolioInicio.Text, "^\d+").Value
+                    sFolioFin = System.Text.RegularExpressions.Regex.Match(cmbFolioFin.Text, "^\d+").Value
                     ' With the same start and end, the filter uses only the start ident, without
                     ' the bactiva condition.
                     If cmbFolioInicio.Text = cmbFolioFin.Text Then

@@ -389,7 +389,7 @@ Public Class DestajoTests
     ' corre su hilo) avisa y no toca las rejillas. Con el operario 9853 (F3), sin detalle, termina
     ' sobre sus dos capturas de hoy como las dejan Cupón productivo y Asignación de cupones (0
     ' minutos, costo por minuto infinito): el resumen da sus renglones y el libro, las dos actividades
-    ' y los tres renglones del operario.
+    ' y los tres renglones del operario. Con operario y proceso marcados también termina.
     <Fact>
     Public Sub NominaDiariaSinFiltroAvisaYConOperarioTermina()
         AbreEmpresaDemo()
@@ -423,6 +423,10 @@ Public Class DestajoTests
                 Llama(frm, "thrReporte")
                 Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                 Assert.Equal({"9853", "MINUTOS", "IMPORTE", "% EFIC"}, resumen.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(CStr(r.Cells(5).Value), CStr(r.Cells(0).Value))).ToArray())
+                CType(Campo(frm, "CheckBox2"), CheckBox).Checked = True
+                Llama(frm, "thrReporte")
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                Assert.Equal("9853", resumen.Item(0, 0).Value)
             End Using
             ' El libro nuevo de la carpeta temporal que lleva al operario (otras corridas también escriben LibroN.xlsx ahí).
             Dim hoja = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)).Select(Function(f) New ClosedXML.Excel.XLWorkbook(f)).First(Function(l) l.Worksheet(1).Search("Operario 9853").Any()).Worksheet(1)
@@ -444,21 +448,23 @@ Public Class DestajoTests
         Sql("DELETE FROM procesos WHERE id_pross = 9852")
     End Sub
 
-    ' Eficiencias y pago (FrmRpDsj07) por fechas con detalle por día: 10 piezas de 3 minutos a 2.5
-    ' en una jornada de 480 - 60 minutos dan 30 minutos productivos, 7.14% y 75 de pago, en el
-    ' libro que deja la exportación.
+    ' Eficiencias y pago (FrmRpDsj07) por fechas con detalle por día, desde el operario 9862 tecleado:
+    ' 10 y 4 piezas de 3 minutos a 2.5 en dos folios del martes, jornadas de 480 - 60 minutos, dan 42
+    ' minutos productivos de 840, 5% y 75 + 30 de pago ese martes, en el libro que deja la exportación;
+    ' el operario 9860, antes del tecleado, no sale.
     <Fact>
     Public Sub EficienciaYPagoDelOperarioSalenEnElLibro()
         AbreEmpresaDemo()
         BorraEficiencias()
         Dim dia As New Date(2020, 3, 3)   ' martes
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9861, 'P9861', 'Ensamble 9861')")
-        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9862, '9862', 'Operario 9862', 9861)")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9862, '9862', 'Operario 9862', 9861), (9860, '9860', 'Operario 9860', 9861)")
         Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act) VALUES (9863, 'ACT9863', 'Armado', 2.5, 3, 1)")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9864, '0', 'C9864', 9864, 'A01', 'OP', '', 1)")
         Sql("INSERT INTO transacciodocto (iddocto, folio, concep, muestra) VALUES (9865, 9864, 'OP', 0)")
-        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon, min_ci) VALUES (9866, 9864, 1, 9863, 10, 1, 0)")
-        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9867, 9867, 9862, 9863, 9866, @p0, @p0, '10:00', 0, 2.5, 3, 480, 60)", dia)
+        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon, min_ci) VALUES (9866, 9864, 1, 9863, 10, 1, 0), (9869, 9864, 1, 9863, 4, 1, 0)")
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9867, 9867, 9862, 9863, 9866, @p0, @p0, '10:00', 0, 2.5, 3, 480, 60), " &
+            "(9869, 9869, 9862, 9863, 9869, @p0, @p0, '11:00', 0, 2.5, 3, 480, 60), (9870, 9870, 9860, 9863, 9866, @p0, @p0, '12:00', 0, 2.5, 3, 480, 60)", dia)
         ' Sin semanas del año en curso la forma no carga los rangos.
         Dim sinSemana As Boolean = Sql("SELECT id FROM tblcalendario WHERE anio=@p0", Now.Year).Rows.Count = 0
         If sinSemana Then Sql("INSERT INTO tblcalendario (id, numsemana, diaini, diafin, anio) VALUES (9868, 1, @p0, @p1, @p2)", New Date(Now.Year, 1, 1), New Date(Now.Year, 1, 7), Now.Year)
@@ -473,15 +479,17 @@ Public Class DestajoTests
                 CType(Campo(frm, "dtpFechaI"), DateTimePicker).Value = dia.AddDays(-1)
                 CType(Campo(frm, "dtpFechaF"), DateTimePicker).Value = dia.AddDays(5)
                 CType(Campo(frm, "chkFirma"), CheckBox).Checked = True
+                CType(Campo(frm, "txtCodOperIni"), TextBox).Text = "9862"
+                Llama(frm, "txtCodOperIni_LostFocus", frm, EventArgs.Empty)
                 Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
             End Using
             Assert.Empty(avisos)
             ' La exportación guarda el libro en la carpeta temporal (LibroN.xlsx); otras pruebas también.
-            Dim renglones = From f In IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx")
-                            Where IO.File.GetLastWriteTime(f) >= antes.AddSeconds(-1)
-                            From c In New ClosedXML.Excel.XLWorkbook(f).Worksheet(1).Search("Operario 9862")
-                            Select c.WorksheetRow().CellsUsed().Select(Function(x) x.GetString()).ToArray()
-            Assert.Equal({"9862", "Operario 9862", "Ensamble 9861", "7.14%", "420", "30", "0", "75", "0", "0", "0", "0", "0", "75"}, renglones.Single())
+            Dim hoja = (From f In IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx")
+                        Where IO.File.GetLastWriteTime(f) >= antes.AddSeconds(-1)
+                        Select New ClosedXML.Excel.XLWorkbook(f).Worksheet(1)).Single(Function(h) h.Search("Operario 9862").Any())
+            Assert.Empty(hoja.Search("Operario 9860"))
+            Assert.Equal({"9862", "Operario 9862", "Ensamble 9861", "5.00%", "840", "42", "0", "105", "0", "0", "0", "0", "0", "105"}, hoja.Search("Operario 9862").Single().WorksheetRow().CellsUsed().Select(Function(x) x.GetString()).ToArray())
         Finally
             If sinSemana Then Sql("DELETE FROM tblcalendario WHERE id = 9868")
             Sql("UPDATE tblconfiguraciontk SET valor=0 WHERE ctipodoc=662 AND ident=70")
@@ -490,12 +498,12 @@ Public Class DestajoTests
     End Sub
 
     Private Shared Sub BorraEficiencias()
-        Sql("DELETE FROM tblcapturaoper WHERE ident = 9867")
-        Sql("DELETE FROM tblcupones WHERE id = 9866")
+        Sql("DELETE FROM tblcapturaoper WHERE ident IN (9867, 9869, 9870)")
+        Sql("DELETE FROM tblcupones WHERE id IN (9866, 9869)")
         Sql("DELETE FROM transacciodocto WHERE iddocto = 9865")
         Sql("DELETE FROM planea_produccion WHERE ident = 9864")
         Sql("DELETE FROM tblactividades WHERE idactivid = 9863")
-        Sql("DELETE FROM tbloperarios WHERE idoperario = 9862")
+        Sql("DELETE FROM tbloperarios WHERE idoperario IN (9860, 9862)")
         Sql("DELETE FROM procesos WHERE id_pross = 9861")
     End Sub
 End Class

@@ -695,12 +695,15 @@ Public Class IngenieriaTests
         rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells(0).Value).Trim.StartsWith(texto)).Cells(0)
     End Sub
 
+    ' Marbetes por orden (FrmRptIng21): la selección libre y luego el rango de folios 9672R01->OP a 9676R01->OP
+    ' (folio con la letra R de la empresa), que lleva las dos órdenes al libro.
     <Fact>
     Public Sub MarbetesPorOrdenEnSeleccionLibreHaceLibroConRangosYTotales()
         AbreEmpresaDemo()
         SiembraOrdenTerminada(9672)
-        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden = @p0 AND padre = '0'", 9672).Rows(0)(0))
-        Sql("INSERT INTO tblmarbetes (id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, 9672, 1, 40, 40, 'CAJA')", ident)
+        SiembraOrdenTerminada(9676)
+        Sql("UPDATE planea_produccion SET folio = 'R01' WHERE orden IN (9672, 9676)")
+        Sql("INSERT INTO tblmarbetes (id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) SELECT ident, orden, 1, 40, 40, 'CAJA' FROM planea_produccion WHERE orden IN (9672, 9676) AND padre = '0'")
         Dim frm As New FrmRptIng21
         Dim avisos As New List(Of String)
         Dim inicio As Date = Now.AddSeconds(-1)
@@ -709,18 +712,25 @@ Public Class IngenieriaTests
             Dim libre As RadioButton = CType(Campo(frm, "rdbLibre"), RadioButton)
             libre.Checked = True
             Llama(frm, "rdbLibre_Click", libre, EventArgs.Empty)
-            Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9672A->OP")
+            Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9672R01->OP")
             Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            CType(Campo(frm, "rdbFolio"), RadioButton).Checked = True
+            Dim desde As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox), hasta As ComboBox = CType(Campo(frm, "cmbFolioFin"), ComboBox)
+            desde.SelectedIndex = desde.FindStringExact("9672R01->OP")
+            hasta.SelectedIndex = hasta.FindStringExact("9676R01->OP")
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
         End Using
         frm.Hide()
-        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Sql("DELETE FROM tblmarbetes WHERE id_prod IN (9672, 9676)")
         BorraOrdenTerminada(9672)
+        BorraOrdenTerminada(9676)
         BorraSiembra()
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Using xl As New ClosedXML.Excel.XLWorkbook(UltimoLibro(inicio))
             Dim celdas = xl.Worksheets.SelectMany(Function(h) h.CellsUsed()).Select(Function(c) c.GetString().Trim).ToList()
-            Assert.Contains("9672A->OP", celdas)
+            Assert.Contains("9672R01->OP", celdas)
+            Assert.Contains("9676R01->OP", celdas)
             Assert.Contains("PT9672", celdas)
             Assert.Contains("CAJA", celdas)
             Assert.Contains("40", celdas)

@@ -73,18 +73,21 @@ Public Class PlaneacionTests
     End Sub
 
 
-    ' Trabajo: Reporte de estatus (FrmRpEst02), selección libre de una orden, Generar.
+    ' Trabajo: Reporte de estatus (FrmRpEst02), selección libre de una orden, Generar; luego el rango
+    ' 9101R01->OP a 9105R01->OP (folio con la letra R de la empresa) lista las dos órdenes.
     <Fact>
     Public Sub ReporteDeEstatusListaLaOrdenAbierta()
         AbreEmpresaDemo()
         Dim ident As Integer = SiembraOrden(9101)
+        SiembraOrden(9105)
+        Sql("UPDATE planea_produccion SET folio='R01' WHERE orden IN (9101, 9105)")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmRpEst02
             Llama(frm, "FrmRpEst02_Load", frm, EventArgs.Empty)
             Dim fuente As DataGridView = CType(Campo(frm, "dgvFuente"), DataGridView)
             Dim fila As DataGridViewRow = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(1).Value) = ident)
-            Assert.Equal("9101->OP", fila.Cells(0).Value.ToString)
+            Assert.Equal("9101R01->OP", fila.Cells(0).Value.ToString)
             CType(Campo(frm, "dgvDestino"), DataGridView).Rows.Add(fila.Cells(0).Value, ident)
             Llama(frm, "rdbLibre_Click", frm, EventArgs.Empty)
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
@@ -94,9 +97,16 @@ Public Class PlaneacionTests
             Assert.Equal(New Date(2030, 1, 15), reporte.Rows(0).Cells(1).Value)
             Assert.Equal("Abierta", reporte.Rows(0).Cells(6).Value)
             Assert.Equal("Activa", reporte.Rows(0).Cells(7).Value)
+            CType(Campo(frm, "rdbFolio"), RadioButton).Checked = True
+            CType(Campo(frm, "txtOrdInicio"), TextBox).Text = "9101R01->OP"
+            CType(Campo(frm, "txtOrdFin"), TextBox).Text = "9105R01->OP"
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Assert.Empty(avisos)
+            Assert.Equal(2, reporte.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         End Using
                     End Sub)
         BorraOrden(9101)
+        BorraOrden(9105)
     End Sub
 
     ' Trabajo: Validación de movimientos (FrmUti01), selección libre: sin entradas del SDK ligadas
@@ -120,21 +130,26 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: explosión masiva de órdenes (FrmRptPnl01), selección libre de una orden liberada
-    ' (seguimiento.estado 21): el consolidado suma lo pedido del producto y lo que falta surtir.
+    ' (seguimiento.estado 21): el consolidado suma lo pedido del producto y lo que falta surtir. Con la
+    ' orden 9103R01->OP (letra R de la empresa) como Desde, la lista Hasta empieza en ella.
     <Fact>
     Public Sub ExplosionMasivaConsolidaLaOrden()
         AbreEmpresaDemo()
         Dim ident As Integer = SiembraOrden(9103)
+        Sql("UPDATE planea_produccion SET folio='R01' WHERE ident=@p0", ident)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='OP'", 9103)
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", 9103)
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmRptPnl01
             CType(Campo(frm, "chkActiva"), CheckBox).Checked = True
             Llama(frm, "FrmRptPnl01_Load", frm, EventArgs.Empty)
+            Dim desde As ComboBox = CType(Campo(frm, "cmbFolioInicio"), ComboBox)
+            desde.SelectedIndex = desde.FindStringExact("9103R01->OP")
+            Assert.Equal("9103R01->OP", CType(Campo(frm, "cmbFolioFin"), ComboBox).Text)
             Dim fuente As DataGridView = CType(Campo(frm, "dgvFuente"), DataGridView)
-            Assert.Contains(fuente.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "9103->OP")
+            Assert.Contains(fuente.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "9103R01->OP")
             CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True
-            CType(Campo(frm, "dgvDestino"), DataGridView).Rows.Add("9103->OP", ident)
+            CType(Campo(frm, "dgvDestino"), DataGridView).Rows.Add("9103R01->OP", ident)
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
             Assert.Empty(avisos)
             Dim consolidado As DataTable = CType(CType(Campo(frm, "dgvConsolidado"), DataGridView).DataSource, DataTable)

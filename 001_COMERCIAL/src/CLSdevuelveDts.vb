@@ -154,7 +154,7 @@ Public Class CLSdevuelveDts
 
     Public Function RevBloqueo(ByVal tabla As String, ByVal condicion As String) As Boolean
         Dim bloqueo As Boolean = FALSO
-        If CBool(DevuelveValor(" LOCK() as bloqueo ", tabla, condicion)) = VERDADERO Then
+        If CBool(DevuelveValor(" LOCK() as bloqueo ", tabla, condicion)) Then
             bloqueo = VERDADERO
         Else
             bloqueo = FALSO

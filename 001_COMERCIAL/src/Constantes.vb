@@ -4,8 +4,8 @@
 ''' </summary>
 Public Module Constantes
     ' Flags
-    Public Const VERDADERO As Boolean = True
-    Public Const FALSO As Boolean = False
+    Public Const VERDADERO As Byte = 1
+    Public Const FALSO As Byte = 0
     Public Const cBoolTrue As Boolean = True
     Public Const cBoolFalse As Boolean = False
 

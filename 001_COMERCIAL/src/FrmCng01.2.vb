@@ -35,11 +35,10 @@ Partial Public Class FrmCng01
         OdbConnection.CreaConnection(RutaEmp, OdbConnection.sTipoSistema)
 
         valor = ICLSDevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=110 and ident=24", "I")
-        ' Mod by zero throws DivideByZeroException, so the stored value must not be 0. The divisor
-        ' is always valor times -101, so its sign is opposite to valor's.
-        modn = valor * -101
-        ' VB Mod takes the sign of the dividend. For example, autoproces = 5 and valor = 2 give
-        ' modn = -202, so Dif = 5 and the option is disabled.
+        ' Mod by zero throws DivideByZeroException, so the stored value must not be 0. The bit
+        ' valor is set in autoproces when autoproces Mod (valor * 2) is at least valor, as the
+        ' grid reads it: autoproces = 5 and valor = 2 give Dif = 1, and the option is enabled.
+        modn = valor * 2
         Dif = autoproces Mod modn
 
         If Dif < valor Then

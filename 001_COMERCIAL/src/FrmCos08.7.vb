@@ -99,7 +99,7 @@ Partial Public Class FrmCos08
          opc = Verdadero
       End If
 
-      If opc = Verdadero Then
+      If opc Then
          If MsgBox("¿Deseas salir del módulo sin guardar cambios?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
             e.Cancel = Verdadero
          Else
@@ -148,7 +148,7 @@ Partial Public Class FrmCos08
       iclsConfiguraControl.BuscaF3(txtFolio, 1, 0, Nothing)
       txtFolio.Text = FrmGen002_Busquedas.GCodigo
       If txtFolio.Text > "" Then
-         lblImporte.Text = FormatNumber(FrmGen002_Busquedas.Gidentificador, OdbConnection.iDecimalesUnidades, Falso, Verdadero, Verdadero)
+         lblImporte.Text = FormatNumber(FrmGen002_Busquedas.Gidentificador, OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.True)
          tsbEliminar.Enabled = Verdadero
 
          Dim folio As String = CStr(CLng(Val(txtFolio.Text)))
@@ -156,7 +156,7 @@ Partial Public Class FrmCos08
          ' from column 2.
          Dim dtsConsulta As DataTable = iCLSdevuelveDts.DevuelveDTS("folio,ordprod,codigo,descrip,cantidad,costonue,costoant", "tblprorrateoop", "where folio=" & folio, 0).Tables(0)
          For i As Integer = 0 To dtsConsulta.Rows.Count - 1
-            dgvConsulta.Rows.Add(dtsConsulta(i)(0), dtsConsulta(i)(1), dtsConsulta(i)(2), dtsConsulta(i)(3), FormatNumber(dtsConsulta(i)(4), OdbConnection.iDecimalesUnidades, Verdadero, Falso, Verdadero), FormatNumber(dtsConsulta(i)(5), OdbConnection.iDecimalesUnidades, Falso, Verdadero, Verdadero), FormatNumber(dtsConsulta(i)(6), OdbConnection.iDecimalesUnidades, Verdadero, Falso, Falso))
+            dgvConsulta.Rows.Add(dtsConsulta(i)(0), dtsConsulta(i)(1), dtsConsulta(i)(2), dtsConsulta(i)(3), FormatNumber(dtsConsulta(i)(4), OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True), FormatNumber(dtsConsulta(i)(5), OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.True), FormatNumber(dtsConsulta(i)(6), OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False))
          Next
       End If
    End Sub

@@ -72,13 +72,16 @@ Public Class ConfiguracionTests
     ' Control de Procesos (FrmCng01) desde el menú termina de cargar (sólo con su pestaña; las rejillas de correos
     ' que quita no se tocan); los procesos marcados a un usuario se guardan como la suma de
     ' sus valores (autoproces) y se ven marcados al volver a elegirlo tras la recarga; cada proceso queda
-    ' controlado (validar) mientras algún usuario lo tenga, y un segundo Guardar no lo cambia.
+    ' controlado (validar) mientras algún usuario lo tenga, y un segundo Guardar no lo cambia. Al cerrar,
+    ' con Control de Procesos de valor 2, que la suma del usuario (5120) no lleva, su opción M41003 queda habilitada.
     <Fact>
     Public Sub AutorizarProcesosEnFrmCng01GuardaLaSumaYSeVenAlVolverAlUsuario()
         AbreEmpresaDemo()
         Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93)")
         Dim validar As DataTable = Sql("SELECT ident, validar FROM tblconfiguraciontk WHERE ctipodoc = 110")
         Dim correo As DataTable = Sql("SELECT ident, clave, descrip, depto, ctipodoc, valida FROM tblconceptostk WHERE ctipodoc IN (5000, 5003)")
+        Dim valor24 As Object = Sql("SELECT valor FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident = 24")(0)(0)
+        Sql("UPDATE tblconfiguraciontk SET valor = 2 WHERE ctipodoc = 110 AND ident = 24")
         Sql("INSERT INTO tblconfiguraciontk(ident, valor, descrip, validar, ctipodoc) VALUES (91, 1024, 'PRUEBA A', 0, 110), (92, 2048, 'PRUEBA B', 1, 110), (93, 4096, 'PRUEBA C', 1, 110)")
         OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
         Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
@@ -109,7 +112,9 @@ Public Class ConfiguracionTests
                     Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
                     cargado()
                     validarTrasGuardar.Add(estado())
+                    Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 9611
                 End Sub)
+            Assert.True(Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.M41003.Enabled)
             OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
             Assert.Equal(1024 + 4096, CInt(Sql("SELECT autoproces FROM tbl00001tk WHERE iduser = 9611").Rows(0)(0)))
             ' Valores Boolean: con texto ("True") la casilla se pinta sin marca.
@@ -117,9 +122,11 @@ Public Class ConfiguracionTests
             Assert.Equal({"91:1,92:0,93:1", "91:1,92:0,93:1"}, validarTrasGuardar.ToArray())
             Assert.Empty(avisos)
         Finally
+            Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 1
             OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
             Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
             OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+            Sql("UPDATE tblconfiguraciontk SET valor = @p0 WHERE ctipodoc = 110 AND ident = 24", valor24)
             Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93)")
             For Each r As DataRow In validar.Rows
                 Sql("UPDATE tblconfiguraciontk SET validar = @p0 WHERE ctipodoc = 110 AND ident = @p1", r("validar"), r("ident"))
@@ -382,7 +389,7 @@ Public Class ConfiguracionTests
         conceptos.SelectedIndex = Enumerable.Range(0, conceptos.Items.Count).First(Function(k) CInt(CType(conceptos.Items(k), DataRowView)("ident")) = ident)
     End Sub
 
-    ' Días no laborales (FrmRh01) desde el menú: Nuevo, máquina, ciclo y fecha, Guardar; Eliminar ese renglón;
+    ' Días no laborales (FrmRh01) desde el menú: Nuevo, máquina, ciclo y fecha, Guardar (dos veces: uno queda); Eliminar ese renglón;
     ' luego DESCANSO GENERAL (concepto 1): un día para cada ciclo de cada turno, el primero incluido.
     <Fact>
     Public Sub DiaNoLaboralDeFrmRh01SeGuardaYSeElimina()
@@ -398,14 +405,18 @@ Public Class ConfiguracionTests
             EnCulturaMx(Sub() EnLaOpcion(Of FrmRh01)("M80006", avisos,
                 Sub(frm)
                     EsperaCarga(frm)
-                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
-                    EligeConcepto(frm, 9902)
-                    CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
-                    Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
-                    CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
-                    CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 3)
-                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
-                    EsperaCarga(frm)
+                    Dim guarda = Sub()
+                                     Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                                     EligeConcepto(frm, 9902)
+                                     CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ9901"
+                                     Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
+                                     CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
+                                     CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 3)
+                                     Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                                     EsperaCarga(frm)
+                                 End Sub
+                    guarda()
+                    guarda()   ' el mismo día, máquina y ciclo otra vez: "El registro ya existe"
                     Dim dt As DataTable = Sql("SELECT fecha, turno, concepto, idtblconce, idtblturno FROM dias_no_laborales WHERE maquina = @p0", "MQ9901")
                     Assert.Equal(1, dt.Rows.Count)
                     Assert.Equal(New Date(2031, 3, 3), CDate(dt.Rows(0)("fecha")))

@@ -50,12 +50,9 @@ Public Class FrmGen18
         If bSelecAdmin = True Then OdbConnection.sTipoSistema = "AdminPAQ"
         If bSelecComer = True Then OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
 
-        ' The value is written only when the key is missing, so once the key exists a later
-        ' confirmation changes the choice in memory but not in the registry.
-        Dim keyRead As RegistryKey = Registry.ClassesRoot.OpenSubKey(".xlns\xl360sys", True)
-        If keyRead Is Nothing Then
-            keyRead = Registry.ClassesRoot.CreateSubKey(".xlns\xl360sys", RegistryKeyPermissionCheck.Default)
-            keyRead.SetValue("tipoSys", OdbConnection.sTipoSistema)
+        ' A choice made is written (CreateSubKey also opens the key that exists); with none, nothing is.
+        If bSelecAdmin Or bSelecComer Then
+            Registry.ClassesRoot.CreateSubKey(".xlns\xl360sys", RegistryKeyPermissionCheck.Default).SetValue("tipoSys", OdbConnection.sTipoSistema)
         End If
 
         MyBase.Dispose()

@@ -101,6 +101,29 @@ Public Class InicioTests
         End Try
     End Sub
 
+    ' Primer inicio, Seleccionar sistema de gestión (FrmGen18): Aceptar sin elegir no escribe nada (el siguiente
+    ' inicio la vuelve a mostrar); elegir LORLEREL i COMERCIAL y Aceptar la guarda aunque la llave ya exista.
+    <Fact>
+    Public Sub SistemaDeGestionSeGuardaSoloSiSeElige()
+        Dim tipos As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot
+        Dim tipo As Object = tipos.OpenSubKey(".xlns\xl360sys")?.GetValue("tipoSys")
+        tipos.DeleteSubKeyTree(".xlns\xl360sys", False)
+        Try
+            Dim frm As New FrmGen18
+            Llama(frm, "lblBoton_Click", frm, EventArgs.Empty)
+            Assert.Null(tipos.OpenSubKey(".xlns\xl360sys"))
+            tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", "AdminPAQ")
+            frm = New FrmGen18
+            Llama(frm, "lblComer_Click", frm, EventArgs.Empty)
+            Llama(frm, "lblBoton_Click", frm, EventArgs.Empty)
+            Assert.Equal("LORLEREL I COMERCIAL", tipos.OpenSubKey(".xlns\xl360sys").GetValue("tipoSys"))
+        Finally
+            tipos.DeleteSubKeyTree(".xlns\xl360sys", False)
+            If tipo IsNot Nothing Then tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", tipo)
+            OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
+        End Try
+    End Sub
+
     ' Utilerías › Abrir empresa lista las empresas de la base general; Salir deja la empresa abierta
     ' conectada y el menú con los permisos del usuario en ella.
     <Fact>

@@ -329,13 +329,12 @@ Public Class FrmUti01
             MsgBox("El proceso terminó de forma satisfactoria", vbInformation + vbOKOnly)
             pgbProceso.Value = 0
 
-            ' This reload does not filter bcierrecos, unlike the one at load. After a run, the
-            ' list can show orders the first list left out.
+            ' The reload leaves out orders closed by recosting, as the one at load does.
             If rdbLibre.Checked = True Then
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' order by orden", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
                 Else
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' order by orden", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
                 End If
 
                 dgvFuente.Rows.Clear()

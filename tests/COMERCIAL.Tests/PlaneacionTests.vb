@@ -110,11 +110,13 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: Validación de movimientos (FrmUti01), selección libre: sin entradas del SDK ligadas
-    ' (tblplaneamov) lo producido de la orden vuelve a 0.
+    ' (tblplaneamov) lo producido de la orden vuelve a 0; la lista recargada sigue sin la orden 9106,
+    ' cerrada por recosteo.
     <Fact>
     Public Sub ValidacionDeMovimientosRecalculaLoProducido()
         AbreEmpresaDemo()
         Dim ident As Integer = SiembraOrden(9102)
+        Sql("UPDATE planea_produccion SET bcierrecos=1 WHERE ident=@p0", SiembraOrden(9106))
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmUti01
             Llama(frm, "FrmUti01_Load", frm, EventArgs.Empty)
@@ -123,10 +125,13 @@ Public Class PlaneacionTests
             CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True
             CType(Campo(frm, "dgvDestino"), DataGridView).Rows.Add("9102->OP", ident)
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Assert.Contains(fuente.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "9102->OP")
+            Assert.DoesNotContain(fuente.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "9106->OP")
         End Using
         Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos)
         Assert.Equal(0D, CDec(Sql("SELECT ent_prod FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
         BorraOrden(9102)
+        BorraOrden(9106)
     End Sub
 
     ' Trabajo: explosión masiva de órdenes (FrmRptPnl01), selección libre de una orden liberada

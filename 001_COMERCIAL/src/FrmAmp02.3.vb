@@ -79,15 +79,9 @@ Partial Public Class FrmAmp02
                         Dim aCadena03 As String = Nothing
                         Dim aCadena04 As String = Nothing
                         ' This parsing is repeated in ConsultaàrdenesProduccion and
-                        ' CargarComponentes, and all three must split the code the same way. Mid
-                        ' takes IndexOf(LIDENT) characters, which are the characters before
-                        ' LIDENT. If LIDENT starts at index 5, the order number is the first 5
-                        ' characters. If LIDENT is absent, IndexOf is -1 and Mid throws. If the
-                        ' prefix is not numeric, CLng throws. The Catch below shows either
-                        ' message.
-                        Dim LIDENT As String = ICLSDevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ctipodoc=1000 and ident=3", "S").Trim()
-
-                        aCadena02 = Mid(txtCProduccion.Text, 1, txtCProduccion.Text.IndexOf(LIDENT)) 'numero de orden 
+                        ' CargarComponentes, and all three must split the code the same way: the
+                        ' order number is the code's leading digits, whatever letter the folio has.
+                        aCadena02 = System.Text.RegularExpressions.Regex.Match(txtCProduccion.Text, "^\d+").Value 'numero de orden 
                         aCadena03 = txtCProduccion.Text.Substring(txtCProduccion.Text.IndexOf(">") + 1)
                         ' The tipodoc is the text after ">", cut at "_". The serie is everything
                         ' after the first "_". Without "_" the serie is "", which matches rows
@@ -172,9 +166,8 @@ Partial Public Class FrmAmp02
                     Dim aCadena01 As String = ""
                     Dim aCadena02 As String = Nothing
                     Dim aCadena03 As String = Nothing
-                    Dim LIDENT As String = ICLSDevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ctipodoc=1000 and ident=3", "S").Trim()
 
-                    aCadena01 = Mid(txtCProduccion.Text, 1, txtCProduccion.Text.IndexOf(LIDENT)) 'numero de orden 
+                    aCadena01 = System.Text.RegularExpressions.Regex.Match(txtCProduccion.Text, "^\d+").Value 'numero de orden 
                     aCadena02 = txtCProduccion.Text.Substring(txtCProduccion.Text.IndexOf(">") + 1)
                     If aCadena02.Contains("_") = True Then
                         aCadena02 = aCadena02.Substring(0, aCadena02.IndexOf("_"))
@@ -209,12 +202,10 @@ Partial Public Class FrmAmp02
         Dim aCadena02 As String = ""
         Dim aCadena03 As String = Nothing
         Dim aCadena04 As String = Nothing
-        Dim LIDENT As String = ICLSDevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ctipodoc=1000 and ident=3", "S").Trim()
 
-        aCadena01 = Mid(txtCProduccion.Text, 1, txtCProduccion.Text.IndexOf(LIDENT)) 'numero de orden
-        ' The folio is exactly 14 characters starting at LIDENT. A shorter remainder throws here,
-        ' outside this method's Try, so the caller's Catch handles it.
-        aCadena02 = txtCProduccion.Text.Substring(txtCProduccion.Text.IndexOf(LIDENT), 14)
+        aCadena01 = System.Text.RegularExpressions.Regex.Match(txtCProduccion.Text, "^\d+").Value 'numero de orden
+        ' The folio is what lies between the order number and "->".
+        aCadena02 = txtCProduccion.Text.Substring(aCadena01.Length, txtCProduccion.Text.IndexOf("->") - aCadena01.Length)
         aCadena03 = txtCProduccion.Text.Substring(txtCProduccion.Text.IndexOf(">") + 1)
         If aCadena03.Contains("_") = True Then
             aCadena03 = aCadena03.Substring(0, aCadena03.IndexOf("_"))

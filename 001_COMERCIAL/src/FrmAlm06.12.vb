@@ -20,19 +20,17 @@ Partial Public Class FrmAlm06
         Call cargando()
         Dim scodigoP As String = Nothing
         Dim ordprod As String
-        Dim ident As String = iclsDevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=3 AND ctipodoc=1000", "S").Trim
         Dim folio As String = cmbFolioInicio.Text
         Dim folio2 As String = cmbFolioFin.Text
         Dim TABLAEXIST As DataTable = Nothing
         Dim dsumaeleme As Double = 0
         Dim control As Integer = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(0, iRenEnter).Value).Replace("'", "''") & "'", "I")
-        scodigoP = ListaEnteros(dgvMateriaPrima.Item(2, iRenEnter).Value)
+        scodigoP = ListaEnteros(dgvMateriaPrima.Item(5, iRenEnter).Value)
         Dim sumaconsumos As Double
         If rdbFolio.Checked Then
-            ' The slice starts at position 11, and its length is the position of ident in the
-            ' text. The slice must parse as integers or ListaEnteros throws.
-            folio = ListaEnteros(folio.Substring(11, folio.IndexOf(ident)))
-            folio2 = ListaEnteros(folio2.Substring(11, folio2.IndexOf(ident)))
+            ' The combo text holds the order number first (orden + folio + "->" + tipodoc).
+            folio = ListaEnteros(System.Text.RegularExpressions.Regex.Match(folio, "^\d+").Value)
+            folio2 = ListaEnteros(System.Text.RegularExpressions.Regex.Match(folio2, "^\d+").Value)
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ' ordprod is orden plus folio, then '->' and tipodoc, with '_' and seriedoc added
                 ' when a series is present. For example orden 15, folio "A", tipodoc "P" gives
@@ -44,7 +42,7 @@ Partial Public Class FrmAlm06
             Else
                 TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                          "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
-                                                         "where orden between " & folio & " and " & folio2 & " and idprodu01 in(" & scodigoP & ") order by orden").Tables(1)
+                                                         "where orden between " & folio & " and " & folio2 & " and idprodu01 in(" & scodigoP & ") order by orden").Tables(0)
             End If
         ElseIf rdbFecha.Checked Then
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -105,12 +103,12 @@ Partial Public Class FrmAlm06
             ordprod = TABLAEXIST.Rows(i3).Item("ordprod")
             For i As Integer = 0 To dgvCapas.RowCount - 1 Step 1
                 ' Rows with zero or negative units are not distributed.
-                If CDbl(dgvCapas.Item(2, i).Value) > 0 Then
+                If CDbl(dgvCapas.Item(4, i).Value) > 0 Then
                     ' The label picks between the lot layout and the import-record layout, and
                     ' their column positions differ.
                     If lblCapa.Text = "Asignación de Lotes" Then
-                        OdbConnection.lstCapas.Add(New OdbConnection.clsCapas() With {.sNumeroLote = dgvCapas.Item(0, i).Value, .sFechaFabricacion = dgvCapas.Item(1, i).Value, .sFechaCaducidad = dgvCapas.Item(4, i).Value, .dUnidades = dgvCapas.Item(2, i).Value,
-                                               .sCodigoP = dgvMateriaPrima.Item(0, iRenEnter).Value, .sCodigoA = dgvMateriaPrima.Item(5, iRenEnter).Value, .iIdCapas = dgvCapas.Item(3, i).Value, .sOrdProd = ordprod})
+                        OdbConnection.lstCapas.Add(New OdbConnection.clsCapas() With {.sNumeroLote = dgvCapas.Item(0, i).Value, .sFechaFabricacion = dgvCapas.Item(1, i).Value, .sFechaCaducidad = dgvCapas.Item(2, i).Value, .dUnidades = dgvCapas.Item(4, i).Value,
+                                               .sCodigoP = dgvMateriaPrima.Item(0, iRenEnter).Value, .sCodigoA = dgvMateriaPrima.Item(2, iRenEnter).Value, .iIdCapas = dgvCapas.Item(5, i).Value, .sOrdProd = ordprod})
                     Else
                         OdbConnection.lstCapas.Add(New OdbConnection.clsCapas() With {.sPedimento = dgvCapas.Item(7, i).Value, .sFechaPedimento = dgvCapas.Item(1, i).Value, .sAduana = dgvCapas.Item(8, i).Value, .dUnidades = dgvCapas.Item(4, i).Value,
                                                .sCodigoP = dgvMateriaPrima.Item(3, iRenEnter).Value, .sCodigoA = dgvMateriaPrima.Item(4, iRenEnter).Value, .iIdCapas = dgvCapas.Item(16, i).Value, .sOrdProd = ordprod})

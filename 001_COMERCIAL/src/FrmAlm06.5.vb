@@ -34,8 +34,7 @@ Partial Public Class FrmAlm06
                     ' willBandera carries state between the loops below. 1 means the product is
                     ' already in the distribution for this order, 2 means the slot is already
                     ' placed, 3 is left after a layered pass ends, and 4 stops after the first
-                    ' matching slot. It is not reset per order, so a value left by one order
-                    ' affects the next.
+                    ' matching slot. It starts again at 0 for each order row.
                     Dim willBandera As Integer = 0
                     Dim i As Integer
                     Dim Partida As Integer = 0
@@ -170,14 +169,14 @@ Partial Public Class FrmAlm06
                             If sTipoCapa = 28 Or sTipoCapa = 20 Or sTipoCapa = 12 Or sTipoCapa = 25 Or sTipoCapa = 17 Or sTipoCapa = 9 Then
                                 For cpo1x = 0 To dgvMateriaPrima.RowCount - 1
                                     If CDbl(dgvMateriaPrima.Item(4, cpo1x).Value) > 0 And dgvMateriaPrima.Item(0, cpo1x).Value = dtsDatos.Rows.Item(i).Item(1).ToString.Trim Then
-                                        ' Once the distribution has rows, a row for any product
-                                        ' that appears in lstCapas sets sTipoCapa to 0. That skips
+                                        ' Once the distribution has rows, a row of this order for
+                                        ' a product that appears in lstCapas sets sTipoCapa to 0. That skips
                                         ' slot placement for this raw-material row, and the exit
                                         ' check at the end of the loop is not taken.
                                         If dgvDistribucion.Rows.Count >= 1 And sTipoCapa <> 0 Then
                                             For h = 0 To OdbConnection.lstCapas.Count - 1
                                                 For fila = 0 To dgvDistribucion.Rows.Count - 1
-                                                    If dgvDistribucion.Item(1, fila).Value = OdbConnection.lstCapas.Item(h).sCodigoP Then
+                                                    If dgvDistribucion.Item(1, fila).Value = OdbConnection.lstCapas.Item(h).sCodigoP And dgvDistribucion.Item(0, fila).Value = dtsDatos.Rows.Item(i).Item(0).ToString.Trim Then
                                                         sTipoCapa = 0
                                                     End If
                                                 Next
@@ -300,6 +299,7 @@ Partial Public Class FrmAlm06
                         ' This runs for every order, including orders with totSal 0.
                         sumatoria(dtsDatos.Rows.Item(i).Item(1).ToString.Trim, totSal)
                         Partida = 0
+                        willBandera = 0
                     Next
                     dgvDistribucion.PerformLayout()
                     distribucion()

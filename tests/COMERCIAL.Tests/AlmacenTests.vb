@@ -156,7 +156,7 @@ Public Class AlmacenTests
 
     ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
     ' con folio vacío o con la letra de la empresa (E01-…, que Val leía como exponente): la orden elegida
-    ' con F3 o tecleada carga su estado, su producto terminado y la mezcla (sección 4).
+    ' con F3 o tecleada carga su estado, su producto terminado y sus dos mezclas (sección 4), también sobre otra ya cargada.
     <Fact>
     Public Sub SustitucionDeMezclasCargaLaOrdenPorSuClave()
         AbreEmpresaDemo()
@@ -165,17 +165,18 @@ Public Class AlmacenTests
             For Each orden In {New Object() {9403, ""}, New Object() {9404, "E01-0000000004"}}
                 Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden(0))
                 Sql("DELETE FROM seguimiento WHERE cfolio=@p0", orden(0))
-                For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 4}}
+                For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 4}, New Object() {"PT001", "MP002", 3, 4}}
                     Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cantidad, salida_act, mrp) " &
                         "VALUES (@p0, @p1, 'OP', '', @p2, @p3, @p4, @p4, @p5, 1, 5, 0, 0)", orden(0), orden(1), renglon(0), renglon(1), renglon(2), renglon(3))
                 Next
                 Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden(0))
             Next
-            For Each clave In {"9403->OP", "9404E01-0000000004->OP"}
-                For Each conF3 In {True, False}
-                    Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
-                        frm.Show()
-                        Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
+            ' La segunda orden se carga sobre la primera, en la misma pantalla.
+            For Each conF3 In {True, False}
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
+                    frm.Show()
+                    Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
+                    For Each clave In {"9403->OP", "9404E01-0000000004->OP"}
                         If conF3 Then
                             Using EligeEnBusqueda(clave, avisos)
                                 Llama(frm, "cmdF3Produccion_Click", frm, EventArgs.Empty)
@@ -184,14 +185,14 @@ Public Class AlmacenTests
                             frm.txtCProduccion.Text = clave
                             Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
                         End If
-                        Assert.True(frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = 1, clave & ": " & String.Join(" | ", avisos))
+                        Assert.True(frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = 2, clave & ": " & String.Join(" | ", avisos))
                         Assert.Equal("EN PRODUCCION", frm.lblEstado.Text)
                         Assert.Equal("MP001", CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
                         ' Sin mezclas sustitutas en cat_sustitutos no hay nada que sustituir.
                         frm.tstSustituir.PerformClick()
                         Assert.Equal("No cuenta con mezclas sustitutas", frm.lblMensajes.Text)
-                    End Using
-                Next
+                    Next
+                End Using
             Next
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
@@ -262,14 +263,13 @@ Public Class AlmacenTests
     End Sub
 
     ' Una orden 9402 liberada (seguimiento 21) con un producto terminado y dos materias primas: MP001
-    ' tiene por sustitutos MP002 y MP9402, MP002 tiene a MP001 (cat_sustitutos); su clave lleva el tipo
-    ' de documento de la orden (OP).
+    ' tiene por sustitutos MP002 y MP9402, MP002 tiene a MP001 (cat_sustitutos); su folio K01 no lleva
+    ' serie ni la letra de la empresa, y su clave lleva el tipo de documento de la orden (OP).
     Private Shared Sub SiembraOrdenSustitucion(orden As Integer)
         BorraOrdenSustitucion(orden)
-        If Sql("SELECT ident FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'OP', 'Orden de producción', 1000)")
         For Each renglon In {New Object() {"0", "PT001", 1, 1, "PRODUCTO TERMINADO UNO"}, New Object() {"PT001", "MP001", 2, 3, "MATERIA PRIMA UNO"}, New Object() {"PT001", "MP002", 3, 3, "MATERIA PRIMA DOS"}}
             Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cnombrep01, cantidad, reservado, salida_act, bcierrecos) " &
-                "VALUES (@p0, 'OP01-000000001', 'OP', '', @p1, @p2, @p3, @p3, @p4, 1, @p5, 5, 0, 0, 0)", orden, renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
+                "VALUES (@p0, 'K01', 'OP', '', @p1, @p2, @p3, @p3, @p4, 1, @p5, 5, 0, 0, 0)", orden, renglon(0), renglon(1), renglon(2), renglon(3), renglon(4))
         Next
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden)
         Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9402, 'MP9402', 'MATERIA PRIMA SUSTITUTA')")
@@ -297,7 +297,7 @@ Public Class AlmacenTests
             EnLaOpcion(Of COMERCIAL.FrmAmp02)("M40004", avisos, Sub(frm)
                 ' Abre a su tamaño, como las demás pantallas: no crece hasta los paneles que el diseño deja en x 2890.
                 Assert.True(frm.Width < 2560 AndAlso frm.dgvMPS.Right < frm.ClientSize.Width, frm.Width & " px")
-                frm.txtCProduccion.Text = "9402OP01-000000001->OP"
+                frm.txtCProduccion.Text = "9402K01->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
                 elige(frm.dgvMP, "codigoMP", "MP002")
                 Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
@@ -463,8 +463,8 @@ Public Class AlmacenTests
     ' FrmAlm06 Distribuir, en una empresa de identificador D: las órdenes 9470D01 y 9473D01 (10 de MP001
     ' cada una). › Libre: se pasan a la lista, Filtrar trae su materia prima; Aceptar sin cantidades lo
     ' avisa, y con 6 capturados los reparte según la explosión (3 y 3). › Rango de folios: desde la 9473D01
-    ' la lista Hasta no ofrece la 9470D01 (Val leía 9473D01 como exponente); de la 9470D01 a la 9473D01
-    ' reparte igual.
+    ' la lista Hasta no ofrece la 9470D01 (Val leía 9473D01 como exponente); de la 9470D01 a la 9473D01,
+    ' con MP001 por lotes, Aceptar del panel de lotes reparte el lote entre las dos y la distribución lo sigue.
     <Fact>
     Public Sub DistribucionLibreReparteLaCantidadEntreLasOrdenes()
         AbreEmpresaDemo()
@@ -475,6 +475,7 @@ Public Class AlmacenTests
             "SELECT 9473, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo FROM planea_produccion WHERE orden=9470")
         Dim anterior As DataTable = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
         If anterior.Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'D', 'Identificador de empresa', 1000)") Else Sql("UPDATE tblconceptostk SET clave='D' WHERE ident=3 AND ctipodoc=1000")
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 2, 1, 10)")
         Dim reparto = Function(frm As COMERCIAL.FrmAlm06) frm.dgvDistribucion.Rows.Cast(Of DataGridViewRow).
                           Select(Function(r) r.Cells(0).Value & "|" & CDbl(r.Cells(4).Value) & "|" & r.Cells(5).Value).OrderBy(Function(x) x).ToArray
         Dim avisos As New List(Of String)
@@ -504,14 +505,26 @@ Public Class AlmacenTests
                     frm.cmbFolioInicio.SelectedItem = "9470D01->OP"
                     frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9473D01->OP")
                     Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
-                    frm.dgvMateriaPrima.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001").Cells(4).Value = "6"
+                    mp = frm.dgvMateriaPrima.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001")
+                    ' Por lotes: Aceptar del panel de lotes reparte los 3.5 del lote L62A entre las órdenes del rango.
+                    OdbConnection.lstCapas.Clear()
+                    OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
+                    Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=17 WHERE CIDPRODUCTO=2")
+                    frm.dgvMateriaPrima.CurrentCell = mp.Cells(3)
+                    Llama(frm, "dgvMateriaPrima_CellBeginEdit", frm.dgvMateriaPrima, New DataGridViewCellCancelEventArgs(3, mp.Index))
+                    frm.dgvCapas.Rows.Add("L62A", "01/12/2026", "31/12/2030", "10.00", "3.5", "1")
+                    Llama(frm, "tsbAceptaLote_Click", frm, EventArgs.Empty)
+                    Assert.Equal({"9470D01->OP|1.75|1", "9473D01->OP|1.75|1"}, OdbConnection.lstCapas.Select(Function(c) c.sOrdProd & "|" & c.dUnidades & "|" & c.sCodigoA).OrderBy(Function(x) x).ToArray)
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-                    Assert.Equal({"9470D01->OP|3|1", "9473D01->OP|3|1"}, reparto(frm))
+                    Assert.Equal({"9470D01->OP|1.75|1", "9473D01->OP|1.75|1"}, reparto(frm))
                 End Using
             End Sub)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Finally
             Sql("DELETE FROM planea_produccion WHERE orden IN (9470, 9473)")
+            Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO=2")
+            Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=1 WHERE CIDPRODUCTO=2")
+            OdbConnection.iDecimalesUnidades = 0
             If anterior.Rows.Count = 0 Then Sql("DELETE FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000") Else Sql("UPDATE tblconceptostk SET clave=@p0 WHERE ident=3 AND ctipodoc=1000", anterior(0)(0))
         End Try
     End Sub

@@ -238,7 +238,7 @@ Partial Class FrmGen28
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(153, 14)
         Me.Label3.TabIndex = 11
-        Me.Label3.Text = "El total de entregas es mayor a la cantidad producida"
+        Me.Label3.Text = "El total de entregas es igual a la cantidad producida"
         '
         'Label2
         '
@@ -258,7 +258,7 @@ Partial Class FrmGen28
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(138, 14)
         Me.Label1.TabIndex = 9
-        Me.Label1.Text = "El total de entregas es igual a la cantidad producida"
+        Me.Label1.Text = "El total de entregas es mayor a la cantidad producida"
         '
         'Panel3
         '

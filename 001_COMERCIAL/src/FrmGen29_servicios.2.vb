@@ -8,7 +8,7 @@ Partial Public Class FrmGen29_servicios
     Private Sub txtUnidad_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtUnidad.KeyPress
         ' Passing the event args lets the shared helper decide whether each keystroke reaches
         ' txtUnidad.
-        Call ICLSLlenaControl.numeros(e, txtUnidad, 2, 1)
+        Call ICLSLlenaControl.numeros(e, txtUnidad, 10, OdbConnection.iDecimalesUnidades)
     End Sub
 #End Region
 

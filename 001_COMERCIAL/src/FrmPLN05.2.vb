@@ -151,7 +151,7 @@ Partial Public Class FRMPLN05
                     Dim lstComponentesCidmovim As New List(Of Decimal)
                     Dim sumaa As Integer = 0
 
-                    listaComponentes = New List(Of componenteAgrupado)(componentesAgrupados.Where(Function(c) c.agrupado > 0 And c.idProducto = 0))
+                    listaComponentes = pendientes.Take(1).ToList
 
                     For Each idProductoAgrupado In listatemporal
                         ' Single requires idProdu01 to be unique across groups. The same product

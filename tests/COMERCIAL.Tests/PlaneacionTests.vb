@@ -172,6 +172,8 @@ Public Class PlaneacionTests
             Dim datos As DataTable = CType(Campo(frm, "DtsReportes"), DataSet).Tables("Data")
             Dim renglon As DataRow = datos.Rows.Cast(Of DataRow).Single()
             Assert.Equal({"9104->OP", "PT001", "40% de 800.75", "ABIERTA/ACTIVA"}, {renglon("ordpro"), renglon("codigo"), renglon("avance"), renglon("estatus")})
+            ' La leyenda junto al rojo (Panel3, más de 100 %) dice "mayor"; junto al verde (Panel1, 100 %), "igual".
+            Assert.Equal({"mayor", "igual"}, {"Label1", "Label3"}.Select(Function(l) CType(Campo(frm, l), Label).Text.Split(" "c)(5)).ToArray)
         End Using
                     End Sub)
         Sql("DELETE FROM procesos WHERE clave=@p0", "PLN28")
@@ -297,7 +299,7 @@ Public Class PlaneacionTests
             Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1), (@p0 + 10, @p0, 2, 1.5)", folio, folio - 9625)
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 20, 'P', '', 1), (@p0, 20, 'P', '', 2)", folio)
             Sql("INSERT INTO planea_produccion (padre, codigo, producto, idprodu01, seccion, sufijo, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc, cnombrep01, totalprod, proceso) " &
-                "VALUES ('0', 'PT001', 'PT001', 1, 1, 1, @p0, '', @p0, 0, 'P', '', 'PRODUCTO TERMINADO UNO', @p1, '')", folio, folio - 9625)
+                "VALUES ('0', 'PT001', 'PT001', 1, 1, 1, @p0, '', @p0, 0, 'P', '', 'PRODUCTO TERMINADO UNO', @p1, ''), ('0', 'MP001', 'MP001', 2, 1, 1, @p0, '', @p0 + 10, 0, 'P', '', 'MATERIA PRIMA UNO', 1.5, '')", folio, folio - 9625)
         Next
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN05
@@ -313,24 +315,23 @@ Public Class PlaneacionTests
                 Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
                 Assert.Equal({"MP001", "PT001"}, detalles.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(c) c).ToArray)
                 ' el clic del usuario: la casilla se marca sola y luego llega el CellClick de la rejilla
-                Dim partida As Integer = detalles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "PT001").Index
-                detalles.Rows(partida).Cells("Agregar").Value = True
-                Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, partida))
+                For Each codigo As String In {"PT001", "MP001"}
+                    Dim partida As Integer = detalles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = codigo).Index
+                    detalles.Rows(partida).Cells("Agregar").Value = True
+                    Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, partida))
+                Next
             Next
             Dim agrupado As DataGridView = CType(Campo(frm, "dgvAgrupado"), DataGridView)
             Dim componentes As DataGridView = CType(Campo(frm, "dgvComponentes"), DataGridView)
             Assert.Empty(avisos)
-            Assert.Equal(1, agrupado.Rows.Count)
-            Assert.Equal("9628, 9629", agrupado.Rows(0).Cells(0).Value)
-            Assert.Equal(7D, CDec(agrupado.Rows(0).Cells(3).Value))
-            Assert.Equal("PT001", componentes.Rows(0).Cells(0).Value)
-            Assert.Equal(7D, CDec(componentes.Rows(0).Cells(2).Value))
+            Assert.Equal({"9628, 9629 MP001 3", "9628, 9629 PT001 7"}, agrupado.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value & " " & CDec(r.Cells(3).Value)).OrderBy(Function(c) c).ToArray)
+            Assert.Equal({"MP001 3", "PT001 7"}, componentes.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & CDbl(r.Cells(2).Value)).OrderBy(Function(c) c).ToArray)
             CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value = New Date(2030, 1, 15)
             Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso agrupado.Rows.Count = 0)
             Assert.Equal("Se agruparon las órdenes en la orden 9628", CType(Campo(frm, "lblMensajes"), Label).Text)
         End Using
-        Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM planea_produccion WHERE orden IN (9628, 9629) AND movdestino=9628")(0)(0)))
+        Assert.Equal(4, CInt(Sql("SELECT COUNT(*) FROM planea_produccion WHERE orden IN (9628, 9629) AND movdestino=9628")(0)(0)))
         BorraPedidos()
     End Sub
 
@@ -431,7 +432,7 @@ Public Class PlaneacionTests
     End Sub
 
     ' Trabajo: servicios de la orden (FrmGen29_servicios): F3 de la orden 9600, servicio por unidad
-    ' (gasto extra de producción, 2 por pieza de 5), Aceptar, Guardar; un servicio por orden con su
+    ' (gasto extra de producción, 0.25 por pieza de 5, tecleado), Aceptar, Guardar; un servicio por orden con su
     ' cantidad tecleada (12.75, con los decimales de las unidades); luego Eliminar el primero y Guardar.
     <Fact>
     Public Sub ServiciosDeLaOrdenSeGuardanYSeEliminan()
@@ -452,13 +453,19 @@ Public Class PlaneacionTests
                 Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
             End Using
             Assert.Equal("PZA", CType(Campo(frm, "TxtUnidMed"), TextBox).Text)
-            CType(Campo(frm, "txtUnidad"), TextBox).Text = "2"
-            Assert.Equal("10", CType(Campo(frm, "txtCantidadServ"), TextBox).Text)
+            ' Cada tecla de la cantidad por unidad pasa por su KeyPress.
+            Dim unidad As TextBox = CType(Campo(frm, "txtUnidad"), TextBox)
+            For Each c As Char In "0.25"
+                Dim tecla As New KeyPressEventArgs(c)
+                Llama(frm, "txtUnidad_KeyPress", unidad, tecla)
+                If Not tecla.Handled Then unidad.AppendText(c)
+            Next
+            Assert.Equal("1.25", CType(Campo(frm, "txtCantidadServ"), TextBox).Text)
             Llama(frm, "tlbAceptar_Click", frm, EventArgs.Empty)
             Llama(frm, "tstguardar_Click", frm, EventArgs.Empty)
             Assert.Empty(avisos)
             Dim fila As DataRow = Sql("SELECT padre, cantidad, cantidad_u, unidad FROM planea_produccion WHERE orden=9600 AND seccion=7 AND codigo='SRV9600'").Rows(0)
-            Assert.Equal({"PT001", "10", "2", "1"}, {CStr(fila(0)), CDec(fila(1)).ToString("0"), CDec(fila(2)).ToString("0"), CStr(fila(3))})
+            Assert.Equal({"PT001", "1.25", "0.25", "1"}, {CStr(fila(0)), CDec(fila(1)).ToString("0.##"), CDec(fila(2)).ToString("0.##"), CStr(fila(3))})
             Dim grid As DataGridView = CType(Campo(frm, "dgvServicios"), DataGridView)
             Assert.Equal("PRODUCCION", grid.Rows(0).Cells("colTipo").Value)
             ' Servicio por orden: cada tecla pasa por el KeyPress de la cantidad.

@@ -355,8 +355,8 @@ Public Class FrmIng11
     End Sub
 
     Private Sub DgvProceso_SelectionChanged(sender As Object, e As EventArgs) Handles DgvProceso.SelectionChanged
-        ' With two rows or fewer, selection does not load the fields and switches to insert mode.
-        If DgvProceso.RowCount > 2 AndAlso DgvProceso.CurrentRow IsNot Nothing Then
+        ' With no rows, selection does not load the fields and switches to insert mode.
+        If DgvProceso.RowCount > 0 AndAlso DgvProceso.CurrentRow IsNot Nothing Then
             txtClave.Text = DgvProceso(0, DgvProceso.CurrentRow.Index).Value.ToString.Trim
             txtDescrip.Text = DgvProceso(1, DgvProceso.CurrentRow.Index).Value.ToString.Trim
             ' Mid drops the trailing "%" but keeps any leading spaces, e.g. "  5.00%" becomes "

@@ -248,9 +248,9 @@ Public Class FrmIng18
                     ICLSManttoTablas.operacion("INSERT INTO moldeintegrador (Idprodu01,Id_molde) VALUES (" & produc & ", " & idMolde & ")")
                 Next
 
-                ' The integrador flag follows the grid row count after the inserts: 3 rows writes
-                ' 0, 4 or more writes 1.
-                If (dgvMoldeProductos.RowCount < 4) = False Then
+                ' The integrador flag follows the grid row count after the inserts: 2 or more
+                ' rows write 1.
+                If (dgvMoldeProductos.RowCount < 2) = False Then
                     ICLSManttoTablas.operacion("Update moldes set integrador=1 where Id_molde=" & idMolde)
                 Else
                     ICLSManttoTablas.operacion("Update moldes set integrador=0 where Id_molde=" & idMolde)

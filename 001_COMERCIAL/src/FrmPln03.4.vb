@@ -9,9 +9,9 @@ Partial Public Class FrmPln03
 
         columna = 0
 
-        For I As Integer = 0 To DgvMapa.RowCount - 2
+        For I As Integer = 0 To DgvMapa.RowCount - 1
 
-            ' Rows are compared by trimmed machine and mold; the last grid row is never checked.
+            ' Rows are compared by trimmed machine and mold.
             If Trim(DgvMapa.Rows(I).Cells(1).Value) = Trim(maquina) And Trim(DgvMapa.Rows(I).Cells(2).Value) = Trim(molde) Then
                 ' The result is the row index plus 1, so a match in row 0 returns 1; no match
                 ' returns 0.

@@ -202,7 +202,7 @@ Partial Public Class FrmPln06
                             dRes = txtDivCant.Text - (division * i)
                             ' Rounding absorbs floating-point error in division*i, so an even
                             ' split shows the plain share.
-                            If Math.Round(dRes, 5) = Math.Round(division, 6) Then
+                            If Math.Round(dRes, 6) = Math.Round(division, 6) Then
 
                                 dgvDivPart.Rows.Add(substring, FormatNumber(division, OdbConnection.iDecimalesUnidades))
                             Else

@@ -556,8 +556,8 @@ Public Class IngenieriaTests
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
         Assert.Equal("Registro no encontrado", mensaje)
         Assert.Equal({9644, 9645}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)
-        ' Con menos de cuatro productos la operación no queda marcada como integradora.
-        Assert.Equal(0, CInt(integrador))
+        ' Con los dos productos que permiten guardar, la operación queda marcada como integradora.
+        Assert.Equal(1, CInt(integrador))
         BorraSiembra()
     End Sub
 
@@ -763,11 +763,12 @@ Public Class IngenieriaTests
         End Try
     End Sub
 
-    ' Tres procesos 9611-9613 (con dos o menos la rejilla no carga el elegido).
+    ' Dos procesos 9611-9612, los únicos de la rejilla (como en una empresa con sólo esos): el elegido
+    ' llena sus cajas y se elimina.
     <Fact>
     Public Sub ProcesoElegidoSeEliminaYLaRejillaSeRecarga()
         AbreEmpresaDemo()
-        For Each clave As String In {"P9611", "P9612", "P9613"}
+        For Each clave As String In {"P9611", "P9612"}
             Sql("DELETE FROM procesos WHERE clave = @p0", clave)
             Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES (@p0, 'PROCESO A ELIMINAR', 3600, 0, 0, 0, 0, 0, 0, 1)", clave)
         Next
@@ -777,15 +778,17 @@ Public Class IngenieriaTests
         Dim claves As New List(Of String)
         Using ContestaSi(avisos)
             frm.Show()
+            CType(rejilla.DataSource, DataTable).DefaultView.RowFilter = "clave IN ('P9611', 'P9612')"
             rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("clave").Value.ToString.Trim = "P9612").Cells(0)
+            Assert.Equal("P9612", CType(Campo(frm, "txtClave"), TextBox).Text)
             Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
             claves.AddRange(rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("clave").Value.ToString.Trim))
         End Using
         frm.Hide()
-        Dim quedan As Integer = Sql("SELECT clave FROM procesos WHERE clave IN ('P9611', 'P9612', 'P9613')").Rows.Count
-        Sql("DELETE FROM procesos WHERE clave IN ('P9611', 'P9612', 'P9613')")
+        Dim quedan As Integer = Sql("SELECT clave FROM procesos WHERE clave IN ('P9611', 'P9612')").Rows.Count
+        Sql("DELETE FROM procesos WHERE clave IN ('P9611', 'P9612')")
         Assert.Equal({"¿Deseas eliminar el registro seleccionado?"}, avisos.ToArray)
-        Assert.Equal(2, quedan)
+        Assert.Equal(1, quedan)
         Assert.DoesNotContain("P9612", claves)
         Assert.Contains("P9611", claves)
     End Sub

@@ -180,8 +180,8 @@ Public Class PlaneacionTests
         BorraOrden(9104)
     End Sub
 
-    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 25.5 en el almacén 1 (búsquedas F3),
-    ' división en 2 partidas (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar y Salir la cierra.
+    ' Trabajo: orden de producción hecha a mano (FrmPln06): Nuevo, PT001 por 10 en el almacén 1 (búsquedas F3),
+    ' división en 3 partidas iguales (Calcular, Aceptar), Guardar; la forma la vuelve a desplegar y Salir la cierra.
     <Fact>
     Public Sub OrdenDeProduccionManualDivididaSeGuarda()
         AbreEmpresaDemo()
@@ -218,21 +218,21 @@ Public Class PlaneacionTests
             ' la cantidad se teclea en la celda; cada tecla pasa por la validación de la rejilla
             Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(3, 0))
             Dim tecleado As String = ""
-            For Each c As Char In "25.5"
+            For Each c As Char In "10"
                 Dim tecla As New KeyPressEventArgs(c)
                 Llama(frm, "Valid", grid, tecla)
                 If Not tecla.Handled Then tecleado &= c
             Next
             grid(3, 0).Value = tecleado
             Llama(frm, "DgvPedidos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
-            Assert.Equal("25.50", grid(3, 0).Value)
+            Assert.Equal("10.00", grid(3, 0).Value)
             Llama(frm, "btnDivProd_Click", frm, EventArgs.Empty)
             CType(Campo(frm, "rdbDivOrd"), RadioButton).Checked = True
-            CType(Campo(frm, "txtDivPart"), TextBox).Text = "2"
+            CType(Campo(frm, "txtDivPart"), TextBox).Text = "3"
             Llama(frm, "btnAcepDiv_Click", frm, EventArgs.Empty)
             Llama(frm, "ToolStripButton9_Click", frm, EventArgs.Empty)
             Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
-            Assert.Equal(2, grid.RowCount)
+            Assert.Equal(3, grid.RowCount)
             Assert.Equal("PT001", grid(0, 1).Value)
             Assert.NotEqual("", CStr(grid(7, 1).Value))
             ' recién guardada, Salir cierra sin preguntar
@@ -242,9 +242,8 @@ Public Class PlaneacionTests
         End Using
                     End Sub)
         Dim movs As DataTable = Sql("SELECT m.codprod, m.unidades, m.consec FROM transacciomovi m INNER JOIN transacciodocto d ON m.iddocto=d.iddocto WHERE d.concep='OP' AND d.folio=9500 ORDER BY m.consec")
-        Assert.Equal(2, movs.Rows.Count)
-        Assert.Equal(12.75D, CDec(movs.Rows(1)(1)))
-        Assert.Equal(2, Sql("SELECT partida FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP' AND estado=20").Rows.Count)
+        Assert.Equal({3.33D, 3.33D, 3.33D}, movs.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(1))).ToArray)
+        Assert.Equal(3, Sql("SELECT partida FROM seguimiento WHERE cfolio=9500 AND tipodoc='OP' AND estado=20").Rows.Count)
         If diasCapacidad Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=14")
         If valida44 Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=44 AND ctipodoc=102")
         If estructura Then Sql("DELETE FROM estruc_producto WHERE idprodu01=1 AND codigo='E-PT001'")
@@ -541,12 +540,15 @@ Public Class PlaneacionTests
         Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, codigo_m, integrador, estado) VALUES (9700, 'MD97', 'MOLDE 97', 'MD97', 0, 1)")
         Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq, l_ensamble, activa, ftrabajo) VALUES (1, 9700, 'MQ97', 0, 1, 1)")
         Sql("INSERT INTO procesos (clave, nombre) VALUES ('PR97', 'INYECCION')")
-        Sql("INSERT INTO transacciodocto (concep, folio, fecha, sistemorig) VALUES ('OP', 9700, '07/01/2030', 'LORLEREL')")
+        Sql("INSERT INTO transacciodocto (concep, folio, fecha, sistemorig) VALUES ('OP', 9700, '07/01/2030', 'LORLEREL'), ('OP', 9701, '04/02/2030', 'LORLEREL')")
         Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, proceso, maquina, molde, finicial, tinicial, ffinal, tfinal, turno_ex, bnolaboral, producir, pxhora, durhoras, cancel_vir, bcierrecos, ent_prod) " &
             "VALUES ('0', 'PT001', 1, 1, 9700, '', 'OP', '', 'S1', 'PR97', 'MQ97', 'MD97', '07/01/2030', 1, '08/01/2030', 3, 0, 0, 100, 10, 48, 0, 0, 0)")
+        ' Otra orden en la misma máquina y molde, en febrero: el tablero muestra la máquina una vez.
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, serie, proceso, maquina, molde, finicial, tinicial, ffinal, tfinal, turno_ex, bnolaboral, producir, pxhora, durhoras, cancel_vir, bcierrecos, ent_prod) " &
+            "VALUES ('0', 'PT001', 1, 1, 9701, '', 'OP', '', 'S1', 'PR97', 'MQ97', 'MD97', '04/02/2030', 1, '05/02/2030', 3, 0, 0, 100, 10, 48, 0, 0, 0)")
         Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")(0)(0))
         ' liberada a producción (estado 21 del catálogo de seguimiento): la búsqueda F3 de folios la lista
-        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9700, 21, 'OP', '')")
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9700, 21, 'OP', ''), (9701, 21, 'OP', '')")
         Dim avisos As New List(Of String)
         EnCulturaMx(Sub()
         Using t As Timer = CierraAvisos(avisos), frm As New FrmPln03
@@ -558,15 +560,16 @@ Public Class PlaneacionTests
             CType(Campo(frm, "CmbTurno"), ComboBox).SelectedValue = idturno
             CType(Campo(frm, "dtpMapa"), DateTimePicker).Value = New Date(2030, 1, 7)
             ' los folios inicial y final se eligen con F3 y se ven en sus cajas; Aceptar redibuja el tablero
-            For Each folio In {Tuple.Create("btnFolioIni_Click", "txtFolioIni"), Tuple.Create("btnFolioFin_Click", "txtFolioFin")}
-                Using b As Timer = EligeEnBusqueda("9700->OP", avisos)
+            For Each folio In {Tuple.Create("btnFolioIni_Click", "txtFolioIni", "9700->OP"), Tuple.Create("btnFolioFin_Click", "txtFolioFin", "9701->OP")}
+                Using b As Timer = EligeEnBusqueda(folio.Item3, avisos)
                     Llama(frm, folio.Item1, frm, EventArgs.Empty)
                 End Using
                 Dim caja As TextBox = CType(Campo(frm, folio.Item2), TextBox)
-                Assert.Equal("9700->OP", caja.Text)
+                Assert.Equal(folio.Item3, caja.Text)
                 Assert.Same(caja, caja.Parent.GetChildAtPoint(caja.Location + New System.Drawing.Size(caja.Width \ 2, caja.Height \ 2)))
             Next
             Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Assert.Equal(1, mapa.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(1).Value) = "MQ97"))
             Dim fila As DataGridViewRow = mapa.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "MQ97")
             Dim colores As System.Drawing.Color() = {CType(Campo(frm, "Panel6"), Panel).BackColor, CType(Campo(frm, "Panel11"), Panel).BackColor}
             Assert.Equal(6, fila.Cells.Cast(Of DataGridViewCell).Count(Function(c) colores.Contains(c.Style.BackColor)))
@@ -583,9 +586,9 @@ Public Class PlaneacionTests
     End Sub
 
     Private Shared Sub BorraPizarron()
-        Sql("DELETE FROM seguimiento WHERE cfolio=9700 AND tipodoc='OP'")
-        Sql("DELETE FROM planea_produccion WHERE orden=9700 AND tipodoc='OP'")
-        Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio=9700")
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (9700, 9701) AND tipodoc='OP'")
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9700, 9701) AND tipodoc='OP'")
+        Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio IN (9700, 9701)")
         Sql("DELETE FROM tblturnos WHERE nombregrup='P9700'")
         Sql("DELETE FROM maquinas WHERE clave='MQ97'")
         Sql("DELETE FROM moldes WHERE id_molde=9700")

@@ -156,7 +156,8 @@ Public Class AlmacenTests
 
     ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
     ' con folio vacío o con la letra de la empresa (E01-…, que Val leía como exponente): la orden elegida
-    ' con F3 o tecleada carga su estado, su producto terminado y sus dos mezclas (sección 4), también sobre otra ya cargada.
+    ' con F3 o tecleada carga su estado, su producto terminado y sus mezclas (sección 4), también sobre otra ya cargada
+    ' con más mezclas y la última elegida.
     <Fact>
     Public Sub SustitucionDeMezclasCargaLaOrdenPorSuClave()
         AbreEmpresaDemo()
@@ -171,6 +172,7 @@ Public Class AlmacenTests
                 Next
                 Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden(0))
             Next
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, sufijo) VALUES (9403, '', 'OP', '', 'PT001', 'MZ9403', 1, 4, 1)")
             ' La segunda orden se carga sobre la primera, en la misma pantalla.
             For Each conF3 In {True, False}
                 Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
@@ -185,9 +187,10 @@ Public Class AlmacenTests
                             frm.txtCProduccion.Text = clave
                             Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
                         End If
-                        Assert.True(frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = 2, clave & ": " & String.Join(" | ", avisos))
+                        Assert.True(avisos.Count = 0 AndAlso frm.dgvComponentes.RowCount = 1 AndAlso frm.dgvMezclas.RowCount = If(clave = "9403->OP", 3, 2), clave & ": " & String.Join(" | ", avisos))
                         Assert.Equal("EN PRODUCCION", frm.lblEstado.Text)
                         Assert.Equal("MP001", CStr(frm.dgvMezclas.Item("codigoM", 0).Value).Trim)
+                        frm.dgvMezclas.CurrentCell = frm.dgvMezclas.Item("codigoM", frm.dgvMezclas.RowCount - 1)
                         ' Sin mezclas sustitutas en cat_sustitutos no hay nada que sustituir.
                         frm.tstSustituir.PerformClick()
                         Assert.Equal("No cuenta con mezclas sustitutas", frm.lblMensajes.Text)

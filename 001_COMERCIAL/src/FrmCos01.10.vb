@@ -18,12 +18,12 @@ Partial Public Class FrmCos01
             Dim dts As Data.DataTable
             ' The "AdminPAQ" branch uses that back-end's table and column names. Both column lists
             ' keep the same order, so the item indexes below mean the same thing on either
-            ' back-end. The combo text must equal the order number plus the folio, trimmed. Quotes
+            ' back-end. sOrdProdG must equal the order number plus the folio, trimmed. Quotes
             ' are doubled so they fit inside the SQL literal.
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                dts = ICLSdevuelveDts.DevuelveDTS("ccodigop01,mgw10005.cnombrep01,Mgw10005.Cidprodu01,Cantidad,Salida_act,Cnombreu01,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN Mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01  INNER JOIN Mgw10026 ON planea_produccion.unidad=Mgw10026.Cidunidad", "WHERE alltrim(str(orden)) + allTRIM(folio) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='0'", 0).Tables(0)
+                dts = ICLSdevuelveDts.DevuelveDTS("ccodigop01,mgw10005.cnombrep01,Mgw10005.Cidprodu01,Cantidad,Salida_act,Cnombreu01,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN Mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01  INNER JOIN Mgw10026 ON planea_produccion.unidad=Mgw10026.Cidunidad", "WHERE alltrim(str(orden)) + allTRIM(folio) = '" & sOrdProdG.Replace("'", "''") & "' AND Padre='0'", 0).Tables(0)
             Else
-                dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01=M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='0'", 0).Tables(0)
+                dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01=M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & sOrdProdG.Replace("'", "''") & "' AND Padre='0'", 0).Tables(0)
             End If
 
             ' Clearing here means each call rebuilds the whole tree for the selected order.
@@ -43,6 +43,7 @@ Partial Public Class FrmCos01
                     txtCodigoP.Text = dts.Rows(i).Item(0).ToString.Trim
                     txtNombreP.Text = dts.Rows(i).Item(1).ToString.Trim
                     idProd = dts.Rows(i).Item(2).ToString.Trim
+                    iIdMolde = CInt(ClsFuncionesTK.ConsultaParametros("SELECT COALESCE(MAX(id_molde), 0) FROM estruc_producto WHERE idprodu01 = @p0 AND N_optimo = 1 AND padre = '0'", idProd).Rows(0)(0))
                     ' txtDecimal.Text sets the number of decimals. Text that is not a number
                     ' throws, and the Catch below ends the load.
                     txtCantidad.Text = FormatNumber(dts.Rows(i).Item(3).ToString.Trim, txtDecimal.Text, TriState.UseDefault, TriState.False, TriState.False)
@@ -96,9 +97,9 @@ Partial Public Class FrmCos01
         Dim oNodo As New AdvancedDataGridView.TreeGridNode
         Dim dts As Data.DataTable
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-            dts = ICLSdevuelveDts.DevuelveDTS("ccodigop01,mgw10005.cnombrep01,Mgw10005.Cidprodu01,Cantidad,Salida_act,Cnombreu01,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN Mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01  INNER JOIN Mgw10026 ON planea_produccion.unidad=Mgw10026.Cidunidad", "WHERE alltrim(str(orden)) + allTRIM(folio) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0)
+            dts = ICLSdevuelveDts.DevuelveDTS("ccodigop01,mgw10005.cnombrep01,Mgw10005.Cidprodu01,Cantidad,Salida_act,Cnombreu01,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN Mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01  INNER JOIN Mgw10026 ON planea_produccion.unidad=Mgw10026.Cidunidad", "WHERE alltrim(str(orden)) + allTRIM(folio) = '" & sOrdProdG.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0)
         Else
-            dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01 = M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0)
+            dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01 = M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & sOrdProdG.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0)
         End If
         Dim codigoP As String = Nothing
         Dim font = New System.Drawing.Font(dtvPlanea.DefaultCellStyle.Font, FontStyle.Bold)

@@ -219,9 +219,8 @@ Partial Public Class FrmCos01
 
     Private Sub CmbOrdPro_SelectedValueChanged(sender As Object, e As EventArgs) Handles CmbOrdPro.SelectedValueChanged
         Dim Orden As String = (CmbOrdPro.Text.Trim)
-        ' Drops the last 14 characters of the shown text to keep the order number. The text must
-        ' be at least 14 characters long, or Mid gets a negative length and throws.
-        Orden = Mid(Orden, 1, Len(Orden) - 14)
+        ' The order number is the text's leading digits ("6302E01" gives 6302).
+        Orden = System.Text.RegularExpressions.Regex.Match(Orden, "^\d+").Value
         Orden = CLng(Val(Orden)).ToString
         If sTipoSistema = "AdminPAQ" Then
             ' The second list only offers orders numbered above the first, so a range always runs

@@ -28,9 +28,9 @@ Partial Public Class FrmCos01
             ' them stops formulas from an earlier export from carrying over.
             costoProd1 = ""
             costoDirec = ""
-            ' The number of zeros is txtDecimal minus 2, so "4" gives "0.00". A value of 2 or less
-            ' gives "0.", and non-numeric text makes CInt throw.
-            For i = 1 To CInt(txtDecimal.Text) - 2
+            ' The number of zeros is txtDecimal, so "2" gives "0.00", and non-numeric text makes
+            ' CInt throw.
+            For i = 1 To CInt(txtDecimal.Text)
                 Formato = Formato & "0"
             Next
             Formato = "0." & Formato
@@ -57,7 +57,7 @@ Partial Public Class FrmCos01
             ' The last two grid rows are not copied.
             For i = 0 To DgvComponentes.RowCount - 3
                 j = 2
-                For c As Integer = 0 To DgvComponentes.ColumnCount - 2
+                For c As Integer = 0 To DgvComponentes.ColumnCount - 3
                     Hoja.Range(Hoja.Cells(renExcel, j), Hoja.Cells(renExcel, j)).BorderAround(, 3, 5)
                     ' This formats the whole column, not just the cell.
                     Hoja.Range(Hoja.Cells(renExcel, j), Hoja.Cells(renExcel, j)).EntireColumn.NumberFormat = Formato

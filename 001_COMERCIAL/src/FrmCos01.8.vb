@@ -77,10 +77,7 @@ Partial Public Class FrmCos01
             Hoja.Range(Hoja.Cells(renExcel, 1), Hoja.Cells(renExcel, colExcel)).BorderAround(, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
             renExcel += 1
         End If
-        ' When inicioRen equals renExcel on entry, C's total stops one row short of the others.
-        ' For example, with inicioRen 10 and 3 rows, rows 10–12 are written, the totals go in row
-        ' 13, C gets =SUM(C10:C11) and E/F get =SUM(E10:E12).
-        sCadena = "=SUM(C" & inicioRen & ":C" & renExcel - 2 & ")"
+        sCadena = "=SUM(C" & inicioRen & ":C" & renExcel - 1 & ")"
         Hoja.Cells(renExcel, "C") = sCadena
         pintaCell(renExcel, 3, Hoja, RGB(+3.38901308E+07 / (&HFEFF), +1.91396889E+08 / (&HFEFF), +2.40220690E+08 / (&HFEFF)), RGB(+1.91905172E+08 / (&HFEFF), +4.39250862E+08 / (&HFEFF), +5.12003448E+08 / (&HFEFF)))
 
@@ -164,9 +161,9 @@ Partial Public Class FrmCos01
             Else
                 If ChkRango.Checked = False Then
                     If CmbOrdPro.Text <> "" Then
+                        sOrdProdG = CmbOrdPro.Text.Trim
                         obtenProducto()
                         Me.sFechaCorte = CStr(dtpFechaCorte.Value)
-                        sOrdProdG = CmbOrdPro.Text.Trim
                         If llenarGrids() <> 0 Then
                             txtCodigoP.Text = ""
                             txtNombreP.Text = ""
@@ -187,10 +184,9 @@ Partial Public Class FrmCos01
                     Dim sOrdP2 As String
                     sOrdP = CmbOrdPro.Text.Trim
                     sOrdP2 = CmbOrd2.Text.Trim
-                    ' The first character is dropped and Val keeps the leading digits, so "P00123"
-                    ' becomes "123". Empty text makes Mid throw, and the Catch below reports it.
-                    sOrdP = Mid(sOrdP, 2, Len(sOrdP) - 1)
-                    sOrdP2 = Mid(sOrdP2, 2, Len(sOrdP2) - 1)
+                    ' The order number is the text's leading digits ("6302E01" gives 6302).
+                    sOrdP = System.Text.RegularExpressions.Regex.Match(sOrdP, "^\d+").Value
+                    sOrdP2 = System.Text.RegularExpressions.Regex.Match(sOrdP2, "^\d+").Value
                     sOrdP = CStr(Val(sOrdP))
                     sOrdP2 = CStr(Val(sOrdP2))
 
@@ -209,8 +205,8 @@ Partial Public Class FrmCos01
                     Dim Hoja = New Excel.Worksheet
 
                     For index As Integer = 0 To dt.Rows.Count - 1
-                        Me.sFechaCorte = dt.AsEnumerable(index).Item(0).ToString.Trim
-                        sOrdProdG = dt.AsEnumerable(index).Item(1).ToString.Trim
+                        Me.sFechaCorte = dt.AsEnumerable(index).Item(1).ToString.Trim
+                        sOrdProdG = dt.AsEnumerable(index).Item(0).ToString.Trim
                         obtenProducto()
 
                         ' An order whose grids fail is marked SinEpaque and skipped. Only orders
@@ -238,14 +234,9 @@ Partial Public Class FrmCos01
                         ' next order.
                         iCalcular = CByte(eCosto.Componente)
                     Next
-                    ' The default sheets are looked up by name, so the new workbook must hold
-                    ' them, and a missing name throws into the Catch. At least one order must have
+                    ' The new workbook's default sheet is dropped. At least one order must have
                     ' been exported, because a workbook must keep one sheet.
                     Hoja = Libro.Worksheets.Item("Hoja1")
-                    Hoja.Delete()
-                    Hoja = Libro.Worksheets.Item("Hoja2")
-                    Hoja.Delete()
-                    Hoja = Libro.Worksheets.Item("Hoja3")
                     Hoja.Delete()
 
                     oApp.Application.Visible = True

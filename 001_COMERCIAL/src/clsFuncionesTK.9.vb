@@ -110,7 +110,7 @@ Partial Public Class ClsFuncionesTK
                     ' and whose document type id is 32.
                     totMov = ICLSdevuelveDts.DevuelveValor("sum(Cunidades) as total", "mgw10010", "WHERE ctextoex01 = '" & Replace(sOrdProd, "'", "''") & "' AND ciddocum02=32 AND cidprodu01=" & dtreg.estructura.Item("idprodu01").ToString.Trim(), "S").Trim()
                 Else
-                    totMov = ICLSdevuelveDts.DevuelveValor("sum(CUNIDADES) as total", "admMovimientos", "WHERE CTEXTOEXTRA1 = '" & Replace(sOrdProd, "'", "''") & "' AND CIDDOCUMENTODE=32 AND CIDPRODUCTO=" & dtreg.estructura.Item("idprodu01").ToString.Trim(), "S").Trim()
+                    totMov = ICLSdevuelveDts.DevuelveValor("sum(CUNIDADES) as total", "admMovimientos", "WHERE CTEXTOEXTRA1 LIKE '" & Replace(sOrdProd, "'", "''") & "->%' AND CIDDOCUMENTODE=32 AND CIDPRODUCTO=" & dtreg.estructura.Item("idprodu01").ToString.Trim(), "S").Trim()
                 End If
                 ' A component with no recorded movement stops everything. The user is told which
                 ' product, and the function returns 0 before raw materials, packaging or processes
@@ -448,7 +448,7 @@ Partial Public Class ClsFuncionesTK
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         totMov = ICLSdevuelveDts.DevuelveValor("sum(Cunidades) as total", "mgw10010", "WHERE ctextoex01 = '" & Replace(sOrdProd, "'", "''") & "' AND ciddocum02=32 AND cidprodu01=" & drListProceso("idprodu01").ToString.Trim(), "S").Trim()
                     Else
-                        totMov = ICLSdevuelveDts.DevuelveValor("sum(CUNIDADES) as total", "admMovimientos", "WHERE CTEXTOEXTRA1 = '" & Replace(sOrdProd, "'", "''") & "' AND CIDDOCUMENTODE=32 AND CIDPRODUCTO=" & drListProceso("idprodu01").ToString.Trim(), "S").Trim()
+                        totMov = ICLSdevuelveDts.DevuelveValor("sum(CUNIDADES) as total", "admMovimientos", "WHERE CTEXTOEXTRA1 LIKE '" & Replace(sOrdProd, "'", "''") & "->%' AND CIDDOCUMENTODE=32 AND CIDPRODUCTO=" & drListProceso("idprodu01").ToString.Trim(), "S").Trim()
                     End If
 
                     ' No movement stops the calculation with return 0, and listaProc keeps the

@@ -399,6 +399,46 @@ Public Class CostosTests
         End Using
     End Sub
 
+    ' Trabajo (Simulador, Costo Real por rango, desde el menú): de 9744E01 (60.5) a 9748E01 (30.25), con
+    ' sus entradas ("…->OP") y dos componentes más con estructura, Calcular deja un libro con una hoja por
+    ' orden; en la de 9748E01 la resina es 0.5 x 30.25 + 5 % (15.88, a 2 decimales) y el total del factor
+    ' abarca los dos renglones de materia prima.
+    <Fact>
+    Public Sub SimuladorCalculaYExportaUnRangoDeOrdenes()
+        AbreEmpresaDemo()
+        Dim borra As Action = Sub()
+                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9744, 9748); DELETE FROM planea_produccion WHERE orden IN (9744, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9748, 9749)")
+                                  BorraEstructura()
+                              End Sub
+        borra()
+        SiembraEstructura()
+        SiembraProducto(9748, "SE9748", "INSERTO 9748")
+        SiembraProducto(9749, "SE9749", "LINER 9749")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, comp_mt, unidad, cantidad, proceso, n_optimo, lineas, rh, peso_u, peso_c, rango) VALUES ('E9744', 'SE9748', 'SE9748', 9748, 0, 2, '1', 1, 'P9744', 1, 0, 0, 1, 1, 0), ('E9744', 'SE9749', 'SE9749', 9749, 0, 2, '1', 1, 'P9744', 1, 0, 0, 1, 1, 0), ('0', 'E9748', 'SE9748', 9748, 9744, 1, '1', 1, 'P9744', 1, 1, 1, 1, 1, 0), ('0', 'E9749', 'SE9749', 9749, 9744, 1, '1', 1, 'P9744', 1, 1, 1, 1, 1, 0)")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, ent_prod, mrp, cidmovim01, serie, finicial, ffinal, cancel_vir, bcierrecos, molde) VALUES " &
+            "(9744, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 60.5, 'P9744', 45.75, 45.75, 0, 0, '', '2030/01/02', '2030/01/04', 0, 0, '9744'), (9748, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 30.25, 'P9744', 20.5, 20.5, 0, 0, '', '2030/01/03', '2030/01/05', 0, 0, '9744')")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CCANCELADO, CUNIDADESPENDIENTES) VALUES (9744, 2, 9744, 0, 60.5), (9748, 2, 9748, 0, 30.25)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CTEXTOEXTRA1) VALUES (9744, 9744, 32, 9744, 45.75, '9744E01->OP'), (9745, 9744, 32, 9748, 1, '9744E01->OP'), (9746, 9744, 32, 9749, 1, '9744E01->OP'), (9747, 9744, 32, 9744, 20.5, '9748E01->OP'), (9748, 9744, 32, 9748, 1, '9748E01->OP'), (9749, 9744, 32, 9749, 1, '9748E01->OP')")
+        Dim avisos As New List(Of String)
+        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
+        EnLaOpcion(Of FrmCos01)("M60001", avisos, Sub(frm)
+            frm.TabCostos.SelectedIndex = 1
+            frm.CmbOrdPro.SelectedIndex = frm.CmbOrdPro.FindStringExact("9744E01")
+            frm.ChkRango.Checked = True
+            frm.CmbOrd2.SelectedIndex = frm.CmbOrd2.FindStringExact("9748E01")
+            frm.TsbCalcular.PerformClick()
+        End Sub)
+        borra()
+        Assert.Empty(avisos)
+        Using xl As New ClosedXML.Excel.XLWorkbook(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f)))
+            Assert.Equal({"9748E01", "9744E01"}, xl.Worksheets.Select(Function(h) h.Name).ToArray())
+            Dim hoja = xl.Worksheet("9748E01")
+            Dim mp = {"MP9745", "MP9747"}.Select(Function(t) hoja.CellsUsed().First(Function(c) Not c.HasFormula AndAlso c.GetString() = t).Address.RowNumber).ToArray()
+            Assert.Equal({"15.88", "0.00"}, {hoja.Cell(mp(0), 3).GetString(), hoja.Cell(mp(0), 3).Style.NumberFormat.Format})
+            Assert.Equal("SUM(C" & mp.Min() & ":C" & mp.Max() & ")", hoja.Cell(mp.Max() + 1, 3).FormulaA1)
+        End Using
+    End Sub
+
     ' Trabajo (Simulador, Hoj. Indirecto): sin procesos la condición no elige ninguno (antes la hoja
     ' terminaba el programa); tras Calcular 100 elige el proceso P9744 y FrmCos06 arma un solo grupo
     ' para el centro de dos procesos, con el producto, su cantidad y la luz: 1 hora, 45.

@@ -53,7 +53,7 @@ Partial Public Class FrmCos08
 
     Private Sub rdbLibre_CheckedChanged(sender As Object, e As EventArgs) Handles rdbLibre.CheckedChanged
         If rdbLibre.Checked Then
-            estadoControl(Falso, Falso, Falso, Falso, Falso, Verdadero, Verdadero, Verdadero, Verdadero, Verdadero)
+            estadoControl(Falso, Falso, Falso, Falso, Verdadero, Verdadero, Verdadero, Verdadero, Verdadero, Verdadero)
             dgvFuente.Refresh()
         End If
     End Sub

@@ -517,6 +517,7 @@ Public Class CostosTests
             frm.txtImporte.Text = "620"
             frm.tsbAgregar.PerformClick()
             frm.rdbLibre.PerformClick()
+            Assert.True(frm.dgvFuente.Enabled)
             For Each elegida As String In {"9771E01->OP", "9770D01->OP"}
                 frm.dgvFuente.CurrentCell = frm.dgvFuente.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells(0).Value) = elegida).Cells(0)
                 frm.btnAgregaUno.PerformClick()

@@ -106,10 +106,8 @@ Partial Public Class FrmCos12
                         End If
                         ' Products with no units or no cost in the month never reach the grid.
                         If dUnitStock > 0 And dCostoProdFact > 0 And dcFactorSal > 0 Then
-                            ' This replaces the product cost with the unit factor divided by units
-                            ' again, so cost 1000 over 10 units gives factor 100 and a shown cost
-                            ' of 10.
-                            dCostoProdFact = dcFactorSal / dUnitStock
+                            ' The product cost becomes its unit cost: 1000 over 10 units gives 100.
+                            dCostoProdFact = dcFactorSal
 
                             ' The rows come ordered by idservicio, so a yellow header row is added
                             ' whenever the service changes. It fills only two cells, which leaves

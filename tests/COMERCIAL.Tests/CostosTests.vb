@@ -815,8 +815,8 @@ Public Class CostosTests
 
     ' Trabajo (FrmCos12, Dist. de Gastos): con la clasificación CL9751 marcada, Aceptar reparte los
     ' 500 del servicio SV9755 por factores 2 y 3 (0.4 y 0.6: 200 y 300) y los 100 del SV9756 por
-    ' factores 1 y 1 (50 y 50); cada renglón queda en tblDistribucion con su servicio. Cancelar
-    ' cierra el panel y devuelve el menú.
+    ' factores 1 y 1 (50 y 50); cada renglón queda en tblDistribucion con su servicio y el costo
+    ' unitario de su orden (100 / 10 y 50 / 5: 10). Cancelar cierra el panel y devuelve el menú.
     <Fact>
     Public Sub DistribucionDeGastosRepartePorFactorYGuarda()
         AbreEmpresaDemo()
@@ -859,8 +859,8 @@ Public Class CostosTests
                         End Using
                     End Sub)
         Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos)
-        Dim dt As DataTable = Sql("SELECT idprodu01, idservic, resultad, composic FROM tblDistribucion WHERE Ordenpro = 'CL9751' AND folio = 0 ORDER BY idservic, idprodu01")
-        Assert.Equal({"9753 9755 0.4 200", "9757 9755 0.6 300", "9753 9756 0.5 50", "9757 9756 0.5 50"},
+        Dim dt As DataTable = Sql("SELECT idprodu01, idservic, resultad, composic, costoord FROM tblDistribucion WHERE Ordenpro = 'CL9751' AND folio = 0 ORDER BY idservic, idprodu01")
+        Assert.Equal({"9753 9755 0.4 200 10", "9757 9755 0.6 300 10", "9753 9756 0.5 50 10", "9757 9756 0.5 50 10"},
                      dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture)))).ToArray())
         BorraDistribucionPorFactor()
     End Sub

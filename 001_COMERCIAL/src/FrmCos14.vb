@@ -145,11 +145,11 @@ Public Class FrmCos14
                         DgvGastos.Rows.Remove(DgvGastos.CurrentRow)
                         btnGrid.Visible = False
                         ubicarCelda(9, 0)
-                        ' Rebuilds the total from the remaining rows, skipping the trailing blank
-                        ' one.
+                        ' Rebuilds the total from the remaining centre (parent) rows, skipping the
+                        ' trailing blank one, as editing a percentage does.
                         txtTotal.Text = 0
                         For i = 0 To DgvGastos.Rows.Count - 2
-                            txtTotal.Text += DgvGastos.Item(6, i).Value
+                            If DgvGastos.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue Then txtTotal.Text += Val(DgvGastos.Item(3, i).Value())
                         Next
 
                     Else

@@ -703,9 +703,9 @@ Public Class CostosTests
     End Sub
 
     ' Trabajo (FrmCos14): F3 del gasto G9761, F3 del centro CC9761 en el grid (renglón del centro y
-    ' de sus dos procesos), porcentajes y Guardar. Con 60 % el reparto se rechaza; con 100 % y los
-    ' procesos a 70/30 quedan dos renglones en tblAsignaGto con esa parte del gasto, y la pantalla
-    ' los vuelve a leer con un total de 100.
+    ' de sus dos procesos), porcentajes y Guardar. Con 60 % el reparto se rechaza; Supr quita el proceso
+    ' del 30 % y el total sigue en los 60 del centro; con 100 % y el otro proceso a 100 queda su renglón
+    ' en tblAsignaGto, y la pantalla lo vuelve a leer con un total de 100.
     <Fact>
     Public Sub AsignacionDeGastoSeGuarda()
         AbreEmpresaDemo()
@@ -732,16 +732,23 @@ Public Class CostosTests
             Next
             Assert.Equal("100", frm.txtTotalCc.Text)
             frm.tstAnalizar.PerformClick()
-            grid.CurrentCell = grid.Item(3, 0)
-            grid.CurrentCell.Value = "100"
-            Llama(frm, "DgvGastos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 0))
+            grid.CurrentCell = grid.Item(1, 2)
+            Using s As Timer = ContestaSi(avisos)
+                Llama(frm, "DgvGastos_KeyUp", grid, New KeyEventArgs(Keys.Delete))
+            End Using
+            Assert.Equal(60.0, CDbl(frm.txtTotal.Text))
+            For Each fila As Integer In {0, 1}
+                grid.CurrentCell = grid.Item(3, fila)
+                grid.CurrentCell.Value = "100"
+                Llama(frm, "DgvGastos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, fila))
+            Next
             frm.tstAnalizar.PerformClick()
             Assert.Equal("CC9761", grid.Item(0, 0).Value)
             Assert.Equal(100.0, CDbl(frm.txtTotal.Text))
         End Using
-        Assert.Equal({"La distribución del porcentaje de los centros de costos debe de ser 100%", "La transacción se realizo de forma correcta"}, avisos)
+        Assert.Equal({"La distribución del porcentaje de los centros de costos debe de ser 100%", "¿Deseas eliminar el registro seleccionado?", "La transacción se realizo de forma correcta"}, avisos)
         Dim dt As DataTable = Sql("SELECT a.porcentaje FROM tblAsignaGto a INNER JOIN tblgextras g ON a.idgasto = g.idgtoext INNER JOIN tblConcepGastosPrinovio c ON a.idcentro = c.idconcepto WHERE g.codgtoext = 'G9761' AND c.codconcep = 'CC9761'")
-        Assert.Equal({30D, 70D}, dt.AsEnumerable().Select(Function(r) CDec(r(0))).OrderBy(Function(v) v).ToArray())
+        Assert.Equal({100D}, dt.AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
         BorraAsignacion()
     End Sub
 

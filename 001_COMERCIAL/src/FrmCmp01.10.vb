@@ -129,8 +129,8 @@ Partial Public Class FrmCmp01
                     .Item(Ctotal.Index, fila).Value = FormatNumber((CDbl(.Item("Cneto", fila).Value) + CDbl(.Item("CIva", fila).Value)), decPrecio, vbFalse, vbFalse, vbFalse)
                     txtSub.Text = 0
                     txtIva.Text = 0
-                    ' Sums all rows except the last one in the grid.
-                    For recorrer As Integer = 0 To .RowCount - 2
+                    ' Sums every row of the grid.
+                    For recorrer As Integer = 0 To .RowCount - 1
                         txtSub.Text = FormatNumber(CDbl(txtSub.Text) + CDbl(.Item(Cneto.Index, recorrer).Value), decPrecio, vbFalse, vbFalse, vbFalse)
                         txtIva.Text = FormatNumber(CDbl(txtIva.Text) + CDbl(.Item(CIva.Index, recorrer).Value), decPrecio, vbFalse, vbFalse, vbFalse)
                     Next

@@ -96,7 +96,7 @@ Partial Public Class FrmCmp01
                     DgvCompras(Ccantidad.Index, j).Value = FormatNumber(dtPedido(j)("Cunidades").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
 
 
-                    DgvCompras(Cprecio.Index, j).Value = FormatNumber(dtPedido(j)("CPRECIO").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.True, TriState.False)
+                    DgvCompras(Cprecio.Index, j).Value = FormatNumber(dtPedido(j)("CPRECIO").ToString.Trim, decPrecio, TriState.UseDefault, TriState.True, TriState.False)
 
                     DgvCompras(Calmacen.Index, j).Value = dtPedido(j)("Ccodigoa01").ToString.Trim
                     DgvCompras(Cunidad.Index, j).Value = dtPedido(j)("CNOMBREU01").ToString.Trim

@@ -152,9 +152,9 @@ Partial Public Class FrmCmp01
                     ' decSDP must hold a number here, or CDbl throws and the error is shown by the
                     ' Catch below.
                     If decSDP <> "NULL" Then
-                        DgvCompras.Item("Cprecio", filaAct).Value = FormatNumber(CDbl(decSDP), iDecimalesUnidades, TriState.True, TriState.True, TriState.True)
+                        DgvCompras.Item("Cprecio", filaAct).Value = FormatNumber(CDbl(decSDP), decPrecio, TriState.True, TriState.True, TriState.True)
                     Else
-                        DgvCompras.Item("Cprecio", filaAct).Value = FormatNumber("0", iDecimalesUnidades, TriState.True, TriState.True, TriState.True)
+                        DgvCompras.Item("Cprecio", filaAct).Value = FormatNumber("0", decPrecio, TriState.True, TriState.True, TriState.True)
                     End If
                     idProducto = CInt(Dts(0)(3).ToString.Trim)
                 Else

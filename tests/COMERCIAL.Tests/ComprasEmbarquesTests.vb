@@ -229,17 +229,22 @@ Public Class ComprasEmbarquesTests
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341)")
         Sql("DELETE FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341")
         Sql("DELETE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=9341")
+        Sql("DELETE FROM admPreciosCompra WHERE CIDPROVEEDOR=9341")
     End Sub
 
-    ' Órden de compra desde el menú: Nuevo, el proveedor y dos partidas (producto de la búsqueda,
-    ' cantidad con decimales y precio escritos) dan el total de productos; Guardar la deja en el
-    ' sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar
-    ' la rechaza, y el folio tecleado la abre de nuevo.
+    ' Órden de compra desde el menú, con unidades a 1 decimal: Nuevo, el proveedor y dos partidas
+    ' (producto de la búsqueda, cantidad con decimales; el precio escrito, o el de lista del proveedor,
+    ' 45.19, con sus 2 decimales) dan el total de productos; el Iva tecleado suma las dos partidas en el
+    ' subtotal; Guardar la deja en el sistema administrativo con el folio que mostraba y la vuelve a
+    ' mostrar, un segundo Guardar la rechaza, y el folio tecleado la abre de nuevo con sus precios.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
         BorraOrdenManual()
         Sql("INSERT INTO admClientes (CIDCLIENTEPROVEEDOR, CCODIGOCLIENTE, CRAZONSOCIAL, CRFC, CTIPOCLIENTE, CESTATUS, CIDMONEDA, CIDMONEDA2, CDESCUENTOMOVTO) VALUES (9341,'PRV9341','FERRETERA 9341','FER010101AAA',3,1,1,1,0)")
+        Sql("INSERT INTO admPreciosCompra (CIDPRODUCTO, CIDPROVEEDOR, CPRECIOCOMPRA) VALUES (3, 9341, 45.19)")
+        Dim decimales As Integer = OdbConnection.iDecimalesUnidades
+        OdbConnection.iDecimalesUnidades = 1
         Dim avisos As New List(Of String)
         Dim folio As String = ""
         Try
@@ -258,7 +263,7 @@ Public Class ComprasEmbarquesTests
                     CType(Campo(frm, "TxtCodigo"), TextBox).Text = "PRV9341"
                     Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
                     Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
-                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "10.5", .Precio = "12.5"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = "3.2"}}
+                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "10.5", .Precio = "12"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = ""}}
                         If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
                         Dim fila As Integer = compras.RowCount - 1
                         compras.CurrentCell = compras.Item(0, fila)
@@ -266,10 +271,13 @@ Public Class ComprasEmbarquesTests
                         Llama(frm, "obtenerPrd")   ' lo que hace escoger el producto en la búsqueda
                         escribe("Calmacen", fila, "1")
                         escribe("Ccantidad", fila, p.Cantidad)
-                        escribe("Cprecio", fila, p.Precio)
+                        If p.Precio <> "" Then escribe("Cprecio", fila, p.Precio)
                     Next
+                    Assert.Equal("45.19", compras.Item("Cprecio", 1).Value)
+                    escribe("CIva", 1, "16")
                     Assert.Empty(avisos)
-                    Assert.Equal(131.25, CDbl(compras.Item("Cneto", 0).Value))
+                    Assert.Equal(126.0, CDbl(compras.Item("Cneto", 0).Value))
+                    Assert.Equal(306.76, CDbl(CType(Campo(frm, "txtSub"), TextBox).Text))
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Espera(Function() Not lector.IsBusy)
@@ -287,12 +295,14 @@ Public Class ComprasEmbarquesTests
                     Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text)
                     Assert.Equal({"MP001", "MP002"}, compras.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Ccodigo").Value)).Where(Function(c) c <> "").OrderBy(Function(c) c).ToArray())
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                    Assert.Equal("45.19", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP002").Cells("Cprecio").Value)
                 End Sub)
             Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
             Assert.Equal(2, mov.Rows.Count)
             Assert.Equal({10.5, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
-            Assert.Equal(12.5, CDbl(mov.Rows(0)("CPRECIO")))
+            Assert.Equal({12.0, 45.19}, {CDbl(mov.Rows(0)("CPRECIO")), CDbl(mov.Rows(1)("CPRECIO"))})
         Finally
+            OdbConnection.iDecimalesUnidades = decimales
             BorraOrdenManual()
         End Try
     End Sub

@@ -94,15 +94,10 @@ Partial Public Class FrmEmb01
                 Call IClsLlenaControl.Mensaje(LblInfo, picMsg, "El número de unidad no existe", CInt(MsgBoxStyle.Exclamation))
                 picMsg.Focus()
             Else
-                ' Weekday with Monday first gives Monday 1 through Sunday 7. Nocircula is shifted
-                ' up by one before the comparison, so a Nocircula of 2 gives 3 and blocks the unit
-                ' on Wednesdays. On a Monday nocir is forced to 7, so the check cannot match that
-                ' day.
+                ' Weekday with Monday first gives Monday 1 through Sunday 7, as Nocircula stores
+                ' the day (1 Lunes … 7 Domingo).
                 Dim dia As Integer = Weekday(dtpEmbarques.Value, FirstDayOfWeek.Monday)
-                Dim nocir As Integer = IClsDevuelveDts.DevuelveValor("Nocircula", "Cat_Unidades", "WHERE unidad = " & sUnidad, "S") + 1
-                If dia = 1 Then
-                    nocir = 7
-                End If
+                Dim nocir As Integer = IClsDevuelveDts.DevuelveValor("Nocircula", "Cat_Unidades", "WHERE unidad = " & sUnidad, "S")
                 If dia = nocir Then
                     Call IClsLlenaControl.Mensaje(LblInfo, picMsg, "La unidad programada para esta fecha no circula", CInt(MsgBoxStyle.Information))
                     picMsg.Focus()
@@ -252,8 +247,8 @@ Partial Public Class FrmEmb01
 
     Private Sub dgvEmbarques_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEmbarques.CellDoubleClick
 
-        ' A double-click on the first row never deletes.
-        If e.RowIndex <> 0 Then
+        ' A double-click on the header (row -1) does not delete.
+        If e.RowIndex >= 0 Then
 
             Call elimina()
         End If

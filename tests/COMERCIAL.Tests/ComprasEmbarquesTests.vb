@@ -321,6 +321,8 @@ Public Class ComprasEmbarquesTests
             "VALUES (@p0,'',9801,'',1,'CLIENTE 9801','OC-9801',1,'PRODUCTO 9801','L9801','',24,'Caja',12,'Frágil',0,0,0,'01',0,1,0,0)", 9801)
     End Sub
 
+    ' La unidad 9801 (no circula el martes, 2) se rechaza el martes 5 y se acepta el miércoles 6; el
+    ' doble clic en la primera partida ofrece borrarla.
     ' "Liberar" de la hoja de embarque: el folio en pantalla queda con estatus 1 (ya no se cambia).
     <Fact>
     Public Sub LiberarHojaDeEmbarqueLaCierra()
@@ -330,6 +332,17 @@ Public Class ComprasEmbarquesTests
         Try
             Dim hoja As New FrmEmb01
             hoja.txtFolio.Text = "9801"
+            hoja.TxtCodUni.Text = "9801"
+            Using t As Timer = CierraAvisos(avisos)
+                For Each dia As Integer In {5, 6}
+                    hoja.dtpEmbarques.Value = New Date(2030, 3, dia)
+                    Llama(hoja, "TxtCodUni_LostFocus", hoja, EventArgs.Empty)
+                    If dia = 5 Then Assert.Equal("La unidad programada para esta fecha no circula", CType(Campo(hoja, "LblInfo"), Label).Text)
+                Next
+                Llama(hoja, "dgvEmbarques_CellDoubleClick", hoja, New DataGridViewCellEventArgs(0, 0))
+            End Using
+            Assert.Equal("Rabón 9801", hoja.txtNomUni.Text)
+            Assert.Contains("Realmente deseas Borrar la partida", avisos)
             Using t As Timer = CierraAvisos(avisos)   ' "¿Deseas liberar el embarque?…"
                 Llama(hoja, "tstLiberar_Click", hoja, EventArgs.Empty)
             End Using

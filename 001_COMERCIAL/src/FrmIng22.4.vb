@@ -76,7 +76,7 @@ Partial Public Class FrmIng22
             dtActividades = iClsDevuelveDts.DevuelveDTS(
                 "codactiv as Codigo, nomactiv as Descripcion, idactivid as Identificador",
                 "tblActividades",
-                "where tipo_act = 2 order by idactivid").Tables(NUMERO_CERO)
+                "where tipo_act = 4 order by idactivid").Tables(NUMERO_CERO)
             If dtActividades.Rows.Count > NUMERO_CERO Then
                 IClsConfiguraControl.BuscaF3(txtCodActividad, 0, 39, dtActividades)
                 B = Trim(FrmGen002_Busquedas.GCodigo)
@@ -104,7 +104,7 @@ Partial Public Class FrmIng22
             dtActividades = iClsDevuelveDts.DevuelveDTS(
                 "codactiv as Codigo, nomactiv as Descripcion, idactivid as Identificador",
                 "tblActividades",
-                "where tipo_act = 3 order by idactivid").Tables(NUMERO_CERO)
+                "where tipo_act = 5 order by idactivid").Tables(NUMERO_CERO)
             If dtActividades.Rows.Count > NUMERO_CERO Then
                 IClsConfiguraControl.BuscaF3(txtCodActExt, 31, 41, dtActividades)
                 B = Trim(FrmGen002_Busquedas.GCodigo)

@@ -82,14 +82,14 @@ Partial Public Class FrmIng22
         ' This skips that event.
         If sValor <> "System.Data.DataRowView" Then
             lblIdTipoCupon.Text = sValor
-            ' nuevo() runs before the panels switch. Id 2 shows only the external panel, id 3
-            ' shows both, and any other id shows only the internal one.
+            ' nuevo() runs before the panels switch. Id 3 (extraordinary) shows only the external
+            ' panel, id 2 (unproductive) shows both, and any other id shows only the internal one.
             nuevo()
-            If lblIdTipoCupon.Text = "2" Then 'externo
+            If lblIdTipoCupon.Text = "3" Then 'externo
                 lblNombreCupon.Text = cbTipoCupon.Text & "."
                 pnlCI.Visible = False
                 pnlCE.Visible = True
-            ElseIf lblIdTipoCupon.Text = "3" Then 'Interno y Externo
+            ElseIf lblIdTipoCupon.Text = "2" Then 'Interno y Externo
                 lblNombreCupon.Text = cbTipoCupon.Text & "."
                 pnlCE.Visible = True
                 pnlCI.Visible = True

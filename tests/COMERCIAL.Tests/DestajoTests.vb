@@ -196,13 +196,15 @@ Public Class DestajoTests
     ' no ofrece la orden liberada (seguimiento 21) y sí la que está en producción (22 en adelante); la
     ' elección llena producto y total, las piezas por bulto dan los bultos, Guardar con otra contraseña
     ' no crea cupones y con la del usuario crea uno por bulto y actividad y los lista sin avisos;
-    ' la duración que Imprimir junta es del mismo tipo en los tres tipos de cupón.
+    ' la duración que Imprimir junta es del mismo tipo en los tres tipos de cupón. Improductivo (2) y
+    ' extraordinario (3) muestran el panel que su Guardar lee, con su actividad (Improductiva 4,
+    ' Extraordinaria 5) en la búsqueda, y se guardan: uno improductivo y uno extraordinario por bulto.
     <Fact>
     Public Sub CuponProductivoEligeLaOrdenYPideLaContrasena()
         AbreEmpresaDemo()
         BorraOrdenDeCupones()
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9321, 'P9321', 'PROCESO 9321')")
-        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9321, 'A9321', 'CORTE 9321', 2.5, 15, 1, 9321), (9322, 'A9322', 'COSTURA 9322', 3, 20, 1, 9321)")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9321, 'A9321', 'CORTE 9321', 2.5, 15, 1, 9321), (9322, 'A9322', 'COSTURA 9322', 3, 20, 1, 9321), (9323, 'A9323', 'LIMPIEZA 9323', 1, 0, 4, 0), (9324, 'A9324', 'REPASO 9324', 2, 10, 5, 0)")
         Sql("INSERT INTO tblasignacion (idasig, idactivida, secuencia, costo, idprodu01) VALUES (9321, 9321, 1, 2.5, 2), (9322, 9322, 2, 3, 2)")
         Dim estados As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND ident IN (21, 22)").Rows.Count = 0
         If estados Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, depto, ctipodoc, valida) VALUES (21, 'L', 'LIBERADA', '', 10, 0), (22, 'E', 'EN PRODUCCION', '', 10, 0)")
@@ -250,6 +252,25 @@ Public Class DestajoTests
                     Dim datos As New CLSdevuelveDts()
                     Assert.Equal(datos.DevuelveDTS("0 as duracion", "tblCupones c", "where c.id_docto = 9321").Tables(0).Columns(0).DataType,
                                  datos.DevuelveDTS("c.Min_CI as duracion", "tblCupones c", "where c.id_docto = 9321").Tables(0).Columns(0).DataType)
+                    For Each t As Integer In {2, 3}
+                        CType(Campo(frm, "cbTipoCupon"), ComboBox).SelectedValue = CDec(t)
+                        Using EligeEnBusqueda("9321A01->OP", avisos)
+                            Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+                        End Using
+                        CType(Campo(frm, "TxtPzaxBulto"), TextBox).Text = "10"
+                        Llama(frm, "TxtPzaxBulto_KeyUp", frm, New KeyEventArgs(Keys.D0))
+                        Assert.True(CType(Campo(frm, If(t = 2, "pnlCI", "pnlCE")), Panel).Visible)
+                        Using EligeEnBusqueda("A932" & (t + 1), avisos)
+                            Llama(frm, If(t = 2, "btnActividad_Click", "btnActExt_Click"), frm, EventArgs.Empty)
+                        End Using
+                        For Each dato As String In If(t = 2, {"txtCodProceso P9321", "txtIdProceso 9321", "txtCodTiempoImp T1", "txtIdTiempoImp 1", "txtNoCupones 1", "txtMinutosImp 12"}, {"txtCodigoProcesoCE P9321", "txtIdProcesoCE 9321"})
+                            CType(Campo(frm, dato.Split(" "c)(0)), TextBox).Text = dato.Split(" "c)(1)
+                        Next
+                        CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                        Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Next
+                    Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                    Assert.Equal({"1 6", "2 1", "3 3"}, Sql("SELECT tipo_cupon, COUNT(*) FROM tblcupones WHERE id_docto = 9321 GROUP BY tipo_cupon ORDER BY tipo_cupon").AsEnumerable().Select(Function(r) CInt(r(0)) & " " & CInt(r(1))).ToArray())
                 End Sub)
         Finally
             BorraOrdenDeCupones()
@@ -263,7 +284,7 @@ Public Class DestajoTests
         Sql("DELETE FROM planea_produccion WHERE ident = 9321")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9321")
         Sql("DELETE FROM tblasignacion WHERE idasig IN (9321, 9322)")
-        Sql("DELETE FROM tblactividades WHERE idactivid IN (9321, 9322)")
+        Sql("DELETE FROM tblactividades WHERE idactivid IN (9321, 9322, 9323, 9324)")
         Sql("DELETE FROM procesos WHERE id_pross = 9321")
         Sql("DELETE FROM tblEtiqueta WHERE Id = 9321")
     End Sub

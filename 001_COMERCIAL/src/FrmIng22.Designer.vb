@@ -201,30 +201,30 @@ Partial Class FrmIng22
         'pnlCE
         '
         Me.pnlCE.Controls.Add(Me.txtIdProcesoCE)
-        Me.pnlCE.Controls.Add(Me.Panel16)
         Me.pnlCE.Controls.Add(Me.txtDescripcionProcesoCE)
+        Me.pnlCE.Controls.Add(Me.Panel16)
         Me.pnlCE.Controls.Add(Me.Label19)
         Me.pnlCE.Controls.Add(Me.txtCodigoProcesoCE)
         Me.pnlCE.Controls.Add(Me.btnProcesoCE)
         Me.pnlCE.Controls.Add(Me.Panel17)
         Me.pnlCE.Controls.Add(Me.Label20)
         Me.pnlCE.Controls.Add(Me.txtIdActExt)
-        Me.pnlCE.Controls.Add(Me.Panel12)
         Me.pnlCE.Controls.Add(Me.txtDescActExt)
+        Me.pnlCE.Controls.Add(Me.Panel12)
         Me.pnlCE.Controls.Add(Me.Label15)
         Me.pnlCE.Controls.Add(Me.txtCodActExt)
         Me.pnlCE.Controls.Add(Me.btnActExt)
         Me.pnlCE.Controls.Add(Me.Panel13)
         Me.pnlCE.Controls.Add(Me.Label16)
-        Me.pnlCE.Location = New System.Drawing.Point(0, 199)
+        Me.pnlCE.Location = New System.Drawing.Point(166, 80)
         Me.pnlCE.Name = "pnlCE"
-        Me.pnlCE.Size = New System.Drawing.Size(982, 37)
+        Me.pnlCE.Size = New System.Drawing.Size(444, 76)
         Me.pnlCE.TabIndex = 20
         Me.pnlCE.Visible = False
         '
         'txtIdProcesoCE
         '
-        Me.txtIdProcesoCE.Location = New System.Drawing.Point(134, 78)
+        Me.txtIdProcesoCE.Location = New System.Drawing.Point(100, 16)
         Me.txtIdProcesoCE.Name = "txtIdProcesoCE"
         Me.txtIdProcesoCE.Size = New System.Drawing.Size(295, 20)
         Me.txtIdProcesoCE.TabIndex = 13
@@ -233,9 +233,9 @@ Partial Class FrmIng22
         'Panel16
         '
         Me.Panel16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel16.Location = New System.Drawing.Point(347, 78)
+        Me.Panel16.Location = New System.Drawing.Point(208, 16)
         Me.Panel16.Name = "Panel16"
-        Me.Panel16.Size = New System.Drawing.Size(531, 20)
+        Me.Panel16.Size = New System.Drawing.Size(232, 21)
         Me.Panel16.TabIndex = 13
         '
         'txtDescripcionProcesoCE
@@ -243,15 +243,15 @@ Partial Class FrmIng22
         Me.txtDescripcionProcesoCE.BackColor = System.Drawing.SystemColors.Control
         Me.txtDescripcionProcesoCE.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDescripcionProcesoCE.Enabled = False
-        Me.txtDescripcionProcesoCE.Location = New System.Drawing.Point(580, 80)
+        Me.txtDescripcionProcesoCE.Location = New System.Drawing.Point(209, 20)
         Me.txtDescripcionProcesoCE.Name = "txtDescripcionProcesoCE"
-        Me.txtDescripcionProcesoCE.Size = New System.Drawing.Size(296, 13)
+        Me.txtDescripcionProcesoCE.Size = New System.Drawing.Size(230, 13)
         Me.txtDescripcionProcesoCE.TabIndex = 16
         '
         'Label19
         '
         Me.Label19.AutoSize = True
-        Me.Label19.Location = New System.Drawing.Point(349, 63)
+        Me.Label19.Location = New System.Drawing.Point(208, 0)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(63, 13)
         Me.Label19.TabIndex = 14
@@ -262,9 +262,9 @@ Partial Class FrmIng22
         Me.txtCodigoProcesoCE.BackColor = System.Drawing.SystemColors.Control
         Me.txtCodigoProcesoCE.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodigoProcesoCE.Enabled = False
-        Me.txtCodigoProcesoCE.Location = New System.Drawing.Point(362, 80)
+        Me.txtCodigoProcesoCE.Location = New System.Drawing.Point(101, 20)
         Me.txtCodigoProcesoCE.Name = "txtCodigoProcesoCE"
-        Me.txtCodigoProcesoCE.Size = New System.Drawing.Size(211, 13)
+        Me.txtCodigoProcesoCE.Size = New System.Drawing.Size(100, 13)
         Me.txtCodigoProcesoCE.TabIndex = 15
         '
         'btnProcesoCE
@@ -274,7 +274,7 @@ Partial Class FrmIng22
         Me.btnProcesoCE.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnProcesoCE.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProcesoCE.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnProcesoCE.Location = New System.Drawing.Point(883, 77)
+        Me.btnProcesoCE.Location = New System.Drawing.Point(3, 15)
         Me.btnProcesoCE.Name = "btnProcesoCE"
         Me.btnProcesoCE.Size = New System.Drawing.Size(93, 22)
         Me.btnProcesoCE.TabIndex = 19
@@ -285,15 +285,15 @@ Partial Class FrmIng22
         'Panel17
         '
         Me.Panel17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel17.Location = New System.Drawing.Point(347, 28)
+        Me.Panel17.Location = New System.Drawing.Point(100, 16)
         Me.Panel17.Name = "Panel17"
-        Me.Panel17.Size = New System.Drawing.Size(532, 21)
+        Me.Panel17.Size = New System.Drawing.Size(102, 21)
         Me.Panel17.TabIndex = 10
         '
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(349, 12)
+        Me.Label20.Location = New System.Drawing.Point(100, 0)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(70, 13)
         Me.Label20.TabIndex = 11
@@ -301,7 +301,7 @@ Partial Class FrmIng22
         '
         'txtIdActExt
         '
-        Me.txtIdActExt.Location = New System.Drawing.Point(580, 5)
+        Me.txtIdActExt.Location = New System.Drawing.Point(110, 54)
         Me.txtIdActExt.Name = "txtIdActExt"
         Me.txtIdActExt.Size = New System.Drawing.Size(297, 20)
         Me.txtIdActExt.TabIndex = 18
@@ -310,7 +310,7 @@ Partial Class FrmIng22
         'Panel12
         '
         Me.Panel12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel12.Location = New System.Drawing.Point(-115, 31)
+        Me.Panel12.Location = New System.Drawing.Point(224, 54)
         Me.Panel12.Name = "Panel12"
         Me.Panel12.Size = New System.Drawing.Size(122, 20)
         Me.Panel12.TabIndex = 11
@@ -320,7 +320,7 @@ Partial Class FrmIng22
         Me.txtDescActExt.BackColor = System.Drawing.SystemColors.Control
         Me.txtDescActExt.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtDescActExt.Enabled = False
-        Me.txtDescActExt.Location = New System.Drawing.Point(-114, 34)
+        Me.txtDescActExt.Location = New System.Drawing.Point(225, 58)
         Me.txtDescActExt.Name = "txtDescActExt"
         Me.txtDescActExt.Size = New System.Drawing.Size(120, 13)
         Me.txtDescActExt.TabIndex = 16
@@ -328,7 +328,7 @@ Partial Class FrmIng22
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(-113, 18)
+        Me.Label15.Location = New System.Drawing.Point(224, 38)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(63, 13)
         Me.Label15.TabIndex = 14
@@ -339,7 +339,7 @@ Partial Class FrmIng22
         Me.txtCodActExt.BackColor = System.Drawing.SystemColors.Control
         Me.txtCodActExt.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodActExt.Enabled = False
-        Me.txtCodActExt.Location = New System.Drawing.Point(-222, 34)
+        Me.txtCodActExt.Location = New System.Drawing.Point(111, 58)
         Me.txtCodActExt.Name = "txtCodActExt"
         Me.txtCodActExt.Size = New System.Drawing.Size(103, 13)
         Me.txtCodActExt.TabIndex = 15
@@ -351,7 +351,7 @@ Partial Class FrmIng22
         Me.btnActExt.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnActExt.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnActExt.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnActExt.Location = New System.Drawing.Point(7, 27)
+        Me.btnActExt.Location = New System.Drawing.Point(3, 53)
         Me.btnActExt.Name = "btnActExt"
         Me.btnActExt.Size = New System.Drawing.Size(103, 22)
         Me.btnActExt.TabIndex = 19
@@ -362,7 +362,7 @@ Partial Class FrmIng22
         'Panel13
         '
         Me.Panel13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel13.Location = New System.Drawing.Point(-230, 29)
+        Me.Panel13.Location = New System.Drawing.Point(110, 54)
         Me.Panel13.Name = "Panel13"
         Me.Panel13.Size = New System.Drawing.Size(108, 20)
         Me.Panel13.TabIndex = 10
@@ -370,7 +370,7 @@ Partial Class FrmIng22
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(-226, 13)
+        Me.Label16.Location = New System.Drawing.Point(110, 38)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(80, 13)
         Me.Label16.TabIndex = 11
@@ -390,23 +390,23 @@ Partial Class FrmIng22
         Me.pnlCI.Controls.Add(Me.Panel15)
         Me.pnlCI.Controls.Add(Me.Label18)
         Me.pnlCI.Controls.Add(Me.Label10)
-        Me.pnlCI.Controls.Add(Me.Panel5)
         Me.pnlCI.Controls.Add(Me.txtCodTiempoImp)
+        Me.pnlCI.Controls.Add(Me.Panel5)
         Me.pnlCI.Controls.Add(Me.btnTiempoImp)
-        Me.pnlCI.Controls.Add(Me.Panel6)
-        Me.pnlCI.Controls.Add(Me.Panel7)
         Me.pnlCI.Controls.Add(Me.txtNoCupones)
+        Me.pnlCI.Controls.Add(Me.Panel7)
         Me.pnlCI.Controls.Add(Me.Label13)
         Me.pnlCI.Controls.Add(Me.Label12)
         Me.pnlCI.Controls.Add(Me.txtMinutosImp)
+        Me.pnlCI.Controls.Add(Me.Panel6)
         Me.pnlCI.Location = New System.Drawing.Point(4, 159)
         Me.pnlCI.Name = "pnlCI"
-        Me.pnlCI.Size = New System.Drawing.Size(200, 61)
+        Me.pnlCI.Size = New System.Drawing.Size(796, 78)
         Me.pnlCI.TabIndex = 19
         '
         'txtIdActividad
         '
-        Me.txtIdActividad.Location = New System.Drawing.Point(-178, -14)
+        Me.txtIdActividad.Location = New System.Drawing.Point(360, 54)
         Me.txtIdActividad.Name = "txtIdActividad"
         Me.txtIdActividad.Size = New System.Drawing.Size(427, 20)
         Me.txtIdActividad.TabIndex = 18
@@ -414,7 +414,7 @@ Partial Class FrmIng22
         '
         'txtIdProceso
         '
-        Me.txtIdProceso.Location = New System.Drawing.Point(-133, 37)
+        Me.txtIdProceso.Location = New System.Drawing.Point(114, 54)
         Me.txtIdProceso.Name = "txtIdProceso"
         Me.txtIdProceso.Size = New System.Drawing.Size(138, 20)
         Me.txtIdProceso.TabIndex = 13
@@ -425,9 +425,9 @@ Partial Class FrmIng22
         Me.txtCodActividad.BackColor = System.Drawing.SystemColors.Control
         Me.txtCodActividad.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodActividad.Enabled = False
-        Me.txtCodActividad.Location = New System.Drawing.Point(-743, 223)
+        Me.txtCodActividad.Location = New System.Drawing.Point(513, 58)
         Me.txtCodActividad.Name = "txtCodActividad"
-        Me.txtCodActividad.Size = New System.Drawing.Size(510, 13)
+        Me.txtCodActividad.Size = New System.Drawing.Size(279, 13)
         Me.txtCodActividad.TabIndex = 22
         '
         'btnActividad
@@ -437,9 +437,9 @@ Partial Class FrmIng22
         Me.btnActividad.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnActividad.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnActividad.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnActividad.Location = New System.Drawing.Point(889, 98)
+        Me.btnActividad.Location = New System.Drawing.Point(421, 53)
         Me.btnActividad.Name = "btnActividad"
-        Me.btnActividad.Size = New System.Drawing.Size(87, 19)
+        Me.btnActividad.Size = New System.Drawing.Size(87, 22)
         Me.btnActividad.TabIndex = 31
         Me.btnActividad.Text = "F3"
         Me.btnActividad.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -448,15 +448,15 @@ Partial Class FrmIng22
         'Panel9
         '
         Me.Panel9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel9.Location = New System.Drawing.Point(-730, 193)
+        Me.Panel9.Location = New System.Drawing.Point(512, 54)
         Me.Panel9.Name = "Panel9"
-        Me.Panel9.Size = New System.Drawing.Size(537, 22)
+        Me.Panel9.Size = New System.Drawing.Size(281, 22)
         Me.Panel9.TabIndex = 22
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(-543, 178)
+        Me.Label14.Location = New System.Drawing.Point(512, 38)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(80, 13)
         Me.Label14.TabIndex = 16
@@ -467,14 +467,14 @@ Partial Class FrmIng22
         Me.txtCodProceso.BackColor = System.Drawing.SystemColors.Control
         Me.txtCodProceso.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodProceso.Enabled = False
-        Me.txtCodProceso.Location = New System.Drawing.Point(-1175, 166)
+        Me.txtCodProceso.Location = New System.Drawing.Point(115, 58)
         Me.txtCodProceso.Name = "txtCodProceso"
-        Me.txtCodProceso.Size = New System.Drawing.Size(942, 13)
+        Me.txtCodProceso.Size = New System.Drawing.Size(299, 13)
         Me.txtCodProceso.TabIndex = 21
         '
         'txtIdTiempoImp
         '
-        Me.txtIdTiempoImp.Location = New System.Drawing.Point(-131, 109)
+        Me.txtIdTiempoImp.Location = New System.Drawing.Point(100, 16)
         Me.txtIdTiempoImp.Name = "txtIdTiempoImp"
         Me.txtIdTiempoImp.Size = New System.Drawing.Size(133, 20)
         Me.txtIdTiempoImp.TabIndex = 13
@@ -487,7 +487,7 @@ Partial Class FrmIng22
         Me.btnProceso.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnProceso.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnProceso.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnProceso.Location = New System.Drawing.Point(-223, 97)
+        Me.btnProceso.Location = New System.Drawing.Point(3, 53)
         Me.btnProceso.Name = "btnProceso"
         Me.btnProceso.Size = New System.Drawing.Size(107, 22)
         Me.btnProceso.TabIndex = 31
@@ -498,15 +498,15 @@ Partial Class FrmIng22
         'Panel15
         '
         Me.Panel15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel15.Location = New System.Drawing.Point(-1187, 150)
+        Me.Panel15.Location = New System.Drawing.Point(114, 54)
         Me.Panel15.Name = "Panel15"
-        Me.Panel15.Size = New System.Drawing.Size(956, 22)
+        Me.Panel15.Size = New System.Drawing.Size(301, 22)
         Me.Panel15.TabIndex = 20
         '
         'Label18
         '
         Me.Label18.AutoSize = True
-        Me.Label18.Location = New System.Drawing.Point(-1182, 134)
+        Me.Label18.Location = New System.Drawing.Point(114, 38)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(70, 13)
         Me.Label18.TabIndex = 17
@@ -515,7 +515,7 @@ Partial Class FrmIng22
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(-1014, 100)
+        Me.Label10.Location = New System.Drawing.Point(556, 0)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(70, 13)
         Me.Label10.TabIndex = 5
@@ -524,9 +524,9 @@ Partial Class FrmIng22
         'Panel5
         '
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel5.Location = New System.Drawing.Point(-730, 123)
+        Me.Panel5.Location = New System.Drawing.Point(100, 16)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(537, 21)
+        Me.Panel5.Size = New System.Drawing.Size(315, 21)
         Me.Panel5.TabIndex = 12
         '
         'txtCodTiempoImp
@@ -534,7 +534,7 @@ Partial Class FrmIng22
         Me.txtCodTiempoImp.BackColor = System.Drawing.SystemColors.Control
         Me.txtCodTiempoImp.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCodTiempoImp.Enabled = False
-        Me.txtCodTiempoImp.Location = New System.Drawing.Point(-908, 108)
+        Me.txtCodTiempoImp.Location = New System.Drawing.Point(101, 20)
         Me.txtCodTiempoImp.Name = "txtCodTiempoImp"
         Me.txtCodTiempoImp.Size = New System.Drawing.Size(313, 13)
         Me.txtCodTiempoImp.TabIndex = 14
@@ -546,9 +546,9 @@ Partial Class FrmIng22
         Me.btnTiempoImp.ForeColor = System.Drawing.SystemColors.WindowText
         Me.btnTiempoImp.Image = My.Resources.Resources.magnifier_zoom_actual_equal
         Me.btnTiempoImp.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnTiempoImp.Location = New System.Drawing.Point(-1061, 74)
+        Me.btnTiempoImp.Location = New System.Drawing.Point(3, 15)
         Me.btnTiempoImp.Name = "btnTiempoImp"
-        Me.btnTiempoImp.Size = New System.Drawing.Size(934, 24)
+        Me.btnTiempoImp.Size = New System.Drawing.Size(93, 22)
         Me.btnTiempoImp.TabIndex = 32
         Me.btnTiempoImp.Text = "F3"
         Me.btnTiempoImp.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -557,24 +557,24 @@ Partial Class FrmIng22
         'Panel6
         '
         Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel6.Location = New System.Drawing.Point(-195, 80)
+        Me.Panel6.Location = New System.Drawing.Point(421, 16)
         Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(349, 21)
+        Me.Panel6.Size = New System.Drawing.Size(129, 21)
         Me.Panel6.TabIndex = 9
         '
         'Panel7
         '
         Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel7.Location = New System.Drawing.Point(-1043, 63)
+        Me.Panel7.Location = New System.Drawing.Point(556, 16)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(850, 22)
+        Me.Panel7.Size = New System.Drawing.Size(93, 22)
         Me.Panel7.TabIndex = 4
         '
         'txtNoCupones
         '
         Me.txtNoCupones.BackColor = System.Drawing.SystemColors.Control
         Me.txtNoCupones.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtNoCupones.Location = New System.Drawing.Point(-989, 82)
+        Me.txtNoCupones.Location = New System.Drawing.Point(557, 20)
         Me.txtNoCupones.Name = "txtNoCupones"
         Me.txtNoCupones.Size = New System.Drawing.Size(91, 13)
         Me.txtNoCupones.TabIndex = 14
@@ -582,7 +582,7 @@ Partial Class FrmIng22
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(-666, 65)
+        Me.Label13.Location = New System.Drawing.Point(421, 0)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(77, 13)
         Me.Label13.TabIndex = 28
@@ -591,7 +591,7 @@ Partial Class FrmIng22
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(-908, 95)
+        Me.Label12.Location = New System.Drawing.Point(100, 0)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(98, 13)
         Me.Label12.TabIndex = 17
@@ -601,7 +601,7 @@ Partial Class FrmIng22
         '
         Me.txtMinutosImp.BackColor = System.Drawing.SystemColors.Control
         Me.txtMinutosImp.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtMinutosImp.Location = New System.Drawing.Point(-620, 80)
+        Me.txtMinutosImp.Location = New System.Drawing.Point(422, 20)
         Me.txtMinutosImp.Name = "txtMinutosImp"
         Me.txtMinutosImp.Size = New System.Drawing.Size(127, 13)
         Me.txtMinutosImp.TabIndex = 29

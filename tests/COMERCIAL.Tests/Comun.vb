@@ -197,4 +197,14 @@ Module Comun
         t.Start()
         Return t
     End Function
+
+    ' Como al teclear: cada tecla pasa por el KeyPress de la forma y entra sólo si éste no la rechaza.
+    Sub Teclea(frm As Form, manejador As String, caja As TextBox, texto As String)
+        caja.Clear()
+        For Each c As Char In texto
+            Dim tecla As New KeyPressEventArgs(c)
+            Llama(frm, manejador, caja, tecla)
+            If Not tecla.Handled Then caja.AppendText(c)
+        Next
+    End Sub
 End Module

@@ -174,16 +174,6 @@ Public Class IngenieriaTests
         Next
     End Sub
 
-    ' Como al teclear: cada tecla pasa por el KeyPress de la forma y entra sólo si éste no la rechaza.
-    Private Shared Sub Teclea(frm As Form, manejador As String, caja As TextBox, texto As String)
-        caja.Clear()
-        For Each c As Char In texto
-            Dim tecla As New KeyPressEventArgs(c)
-            Llama(frm, manejador, caja, tecla)
-            If Not tecla.Handled Then caja.AppendText(c)
-        Next
-    End Sub
-
     ' Como el usuario: Ingeniería > Operaciones; Nuevo, sus datos, 1.25 horas por cambio tecleadas y
     ' la última propiedad de la lista, Guardar.
     <Fact>

@@ -473,12 +473,7 @@ Public Class PlaneacionTests
             End Using
             Assert.Equal("PZA", CType(Campo(frm, "TxtUnidMed"), TextBox).Text)
             ' Cada tecla de la cantidad por unidad pasa por su KeyPress.
-            Dim unidad As TextBox = CType(Campo(frm, "txtUnidad"), TextBox)
-            For Each c As Char In "0.25"
-                Dim tecla As New KeyPressEventArgs(c)
-                Llama(frm, "txtUnidad_KeyPress", unidad, tecla)
-                If Not tecla.Handled Then unidad.AppendText(c)
-            Next
+            Teclea(frm, "txtUnidad_KeyPress", CType(Campo(frm, "txtUnidad"), TextBox), "0.25")
             Assert.Equal("1.25", CType(Campo(frm, "txtCantidadServ"), TextBox).Text)
             Llama(frm, "tlbAceptar_Click", frm, EventArgs.Empty)
             Llama(frm, "tstguardar_Click", frm, EventArgs.Empty)
@@ -493,11 +488,7 @@ Public Class PlaneacionTests
                 Llama(frm, "btnConcepto_Click", frm, EventArgs.Empty)
             End Using
             Dim cantidad As TextBox = CType(Campo(frm, "txtCantidadServ"), TextBox)
-            For Each c As Char In "12.75"
-                Dim tecla As New KeyPressEventArgs(c)
-                Llama(frm, "txtCantidadServ_KeyPress", cantidad, tecla)
-                If Not tecla.Handled Then cantidad.AppendText(c)
-            Next
+            Teclea(frm, "txtCantidadServ_KeyPress", cantidad, "12.75")
             Assert.Equal("12.75", cantidad.Text)
             Llama(frm, "tlbAceptar_Click", frm, EventArgs.Empty)
             Llama(frm, "tstguardar_Click", frm, EventArgs.Empty)

@@ -663,12 +663,7 @@ Public Class VentasLiberacionTests
                     LiberaConAdmin(frm, "TstEmbarque_Click")
                 End Sub)
             End Sub)
-            For Each correo In {buzon, buzon2}
-                Assert.True(correo.Recibido)
-                For Each codigo In {"PT001", "MP001", "MP002"}
-                    Assert.Contains(codigo, correo.Texto)
-                Next
-            Next
+            NombranLosTresProductos(buzon, buzon2)
             Dim precio As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes productos son diferentes a la lista de precio"))
             Dim cajas As String = Assert.Single(avisos, Function(a) a.StartsWith("Los siguientes  productos no cuadra a cajas"))
             Assert.Contains("La cantidad sugerida 1.5" & vbCr, cajas)
@@ -723,12 +718,7 @@ Public Class VentasLiberacionTests
                     LiberaConAdmin(frm, "tstLibera_Click")
                 End Sub)
             End Sub)
-            For Each correo In {buzon, buzon2}
-                Assert.True(correo.Recibido)
-                For Each codigo In {"PT001", "MP001", "MP002"}
-                    Assert.Contains(codigo, correo.Texto)
-                Next
-            Next
+            NombranLosTresProductos(buzon, buzon2)
         Finally
             Sql("UPDATE tblconfiguraciontk SET validar=0 WHERE ident=13")
             Sql("DELETE FROM tbl00002tk WHERE operacion=2")
@@ -736,5 +726,15 @@ Public Class VentasLiberacionTests
             Sql("UPDATE estruc_producto SET n_optimo=1 WHERE n_optimo=9394")
             BorraPedidoDeDosPartidas(9394, 1)
         End Try
+    End Sub
+
+    ' Cada correo llegó y nombra los tres productos del pedido por su código.
+    Private Shared Sub NombranLosTresProductos(ParamArray correos As BuzonSmtp())
+        For Each correo In correos
+            Assert.True(correo.Recibido)
+            For Each codigo In {"PT001", "MP001", "MP002"}
+                Assert.Contains(codigo, correo.Texto)
+            Next
+        Next
     End Sub
 End Class

@@ -244,6 +244,11 @@ Partial Public Class ClsFuncionesTK
         End If
         Return dt
     End Function
+
+    ''' <summary>Número de orden de un folio como "6302E01->OP": sus dígitos iniciales ("" si no los tiene).</summary>
+    Public Shared Function NumeroDeOrden(ByVal folio As String) As String
+        Return System.Text.RegularExpressions.Regex.Match(folio, "^\d+").Value
+    End Function
 #End Region
 
 End Class

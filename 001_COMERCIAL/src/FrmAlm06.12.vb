@@ -29,8 +29,8 @@ Partial Public Class FrmAlm06
         Dim sumaconsumos As Double
         If rdbFolio.Checked Then
             ' The combo text holds the order number first (orden + folio + "->" + tipodoc).
-            folio = ListaEnteros(System.Text.RegularExpressions.Regex.Match(folio, "^\d+").Value)
-            folio2 = ListaEnteros(System.Text.RegularExpressions.Regex.Match(folio2, "^\d+").Value)
+            folio = ListaEnteros(ClsFuncionesTK.NumeroDeOrden(folio))
+            folio2 = ListaEnteros(ClsFuncionesTK.NumeroDeOrden(folio2))
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ' ordprod is orden plus folio, then '->' and tipodoc, with '_' and seriedoc added
                 ' when a series is present. For example orden 15, folio "A", tipodoc "P" gives

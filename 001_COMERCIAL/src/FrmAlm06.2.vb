@@ -213,7 +213,7 @@ Partial Public Class FrmAlm06
 
             Dim sFolioI As String = cmbFolioInicio.Text
             ' The order number is the leading digits of the folio text (orden + folio + '->' + tipodoc).
-            sFolioI = Val(System.Text.RegularExpressions.Regex.Match(sFolioI, "^\d+").Value).ToString
+            sFolioI = Val(ClsFuncionesTK.NumeroDeOrden(sFolioI)).ToString
             Dim dFolioI As Decimal
             If Not Decimal.TryParse(sFolioI, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, dFolioI) Then
                 Throw New FormatException("El folio inicial no es válido")

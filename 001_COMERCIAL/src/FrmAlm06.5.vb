@@ -56,8 +56,8 @@ Partial Public Class FrmAlm06
                     allDocumentos = allDocumentos.Substring(0, allDocumentos.Length - 1)
                     If rdbFolio.Checked Then
                         ' The combo text holds the order number first (orden + folio + "->" + tipodoc).
-                        folInicio = NumeroSql(Val(System.Text.RegularExpressions.Regex.Match(folInicio, "^\d+").Value).ToString)
-                        folFin = NumeroSql(Val(System.Text.RegularExpressions.Regex.Match(folFin, "^\d+").Value).ToString)
+                        folInicio = NumeroSql(Val(ClsFuncionesTK.NumeroDeOrden(folInicio)).ToString)
+                        folFin = NumeroSql(Val(ClsFuncionesTK.NumeroDeOrden(folFin)).ToString)
 
                         ' The AdminPAQ branch uses IIF and BETWEEN() syntax. The other branch uses
                         ' SQL Server CASE and BETWEEN.

@@ -81,7 +81,7 @@ Partial Public Class FrmAmp02
                         ' This parsing is repeated in ConsultaàrdenesProduccion and
                         ' CargarComponentes, and all three must split the code the same way: the
                         ' order number is the code's leading digits, whatever letter the folio has.
-                        aCadena02 = System.Text.RegularExpressions.Regex.Match(txtCProduccion.Text, "^\d+").Value 'numero de orden 
+                        aCadena02 = ClsFuncionesTK.NumeroDeOrden(txtCProduccion.Text) 'numero de orden 
                         aCadena03 = txtCProduccion.Text.Substring(txtCProduccion.Text.IndexOf(">") + 1)
                         ' The tipodoc is the text after ">", cut at "_". The serie is everything
                         ' after the first "_". Without "_" the serie is "", which matches rows
@@ -167,7 +167,7 @@ Partial Public Class FrmAmp02
                     Dim aCadena02 As String = Nothing
                     Dim aCadena03 As String = Nothing
 
-                    aCadena01 = System.Text.RegularExpressions.Regex.Match(txtCProduccion.Text, "^\d+").Value 'numero de orden 
+                    aCadena01 = ClsFuncionesTK.NumeroDeOrden(txtCProduccion.Text) 'numero de orden 
                     aCadena02 = txtCProduccion.Text.Substring(txtCProduccion.Text.IndexOf(">") + 1)
                     If aCadena02.Contains("_") = True Then
                         aCadena02 = aCadena02.Substring(0, aCadena02.IndexOf("_"))
@@ -203,7 +203,7 @@ Partial Public Class FrmAmp02
         Dim aCadena03 As String = Nothing
         Dim aCadena04 As String = Nothing
 
-        aCadena01 = System.Text.RegularExpressions.Regex.Match(txtCProduccion.Text, "^\d+").Value 'numero de orden
+        aCadena01 = ClsFuncionesTK.NumeroDeOrden(txtCProduccion.Text) 'numero de orden
         ' The folio is what lies between the order number and "->".
         aCadena02 = txtCProduccion.Text.Substring(aCadena01.Length, txtCProduccion.Text.IndexOf("->") - aCadena01.Length)
         aCadena03 = txtCProduccion.Text.Substring(txtCProduccion.Text.IndexOf(">") + 1)

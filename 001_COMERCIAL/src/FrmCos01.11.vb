@@ -220,7 +220,7 @@ Partial Public Class FrmCos01
     Private Sub CmbOrdPro_SelectedValueChanged(sender As Object, e As EventArgs) Handles CmbOrdPro.SelectedValueChanged
         Dim Orden As String = (CmbOrdPro.Text.Trim)
         ' The order number is the text's leading digits ("6302E01" gives 6302).
-        Orden = System.Text.RegularExpressions.Regex.Match(Orden, "^\d+").Value
+        Orden = ClsFuncionesTK.NumeroDeOrden(Orden)
         Orden = CLng(Val(Orden)).ToString
         If sTipoSistema = "AdminPAQ" Then
             ' The second list only offers orders numbered above the first, so a range always runs

@@ -185,8 +185,8 @@ Partial Public Class FrmCos01
                     sOrdP = CmbOrdPro.Text.Trim
                     sOrdP2 = CmbOrd2.Text.Trim
                     ' The order number is the text's leading digits ("6302E01" gives 6302).
-                    sOrdP = System.Text.RegularExpressions.Regex.Match(sOrdP, "^\d+").Value
-                    sOrdP2 = System.Text.RegularExpressions.Regex.Match(sOrdP2, "^\d+").Value
+                    sOrdP = ClsFuncionesTK.NumeroDeOrden(sOrdP)
+                    sOrdP2 = ClsFuncionesTK.NumeroDeOrden(sOrdP2)
                     sOrdP = CStr(Val(sOrdP))
                     sOrdP2 = CStr(Val(sOrdP2))
 

@@ -20,8 +20,8 @@ Partial Public Class FrmCos08
             cadfolioini = cmbFolioInicio.Text : CadFolioFin = cmbFolioFin.Text
 
             ' The folio text ("9081A->OP") starts with the order number, its leading digits (Val reads "5501D01" as 55010).
-            cadfolioini = NumeroSql(Val(System.Text.RegularExpressions.Regex.Match(cadfolioini, "^\d+").Value))
-            CadFolioFin = NumeroSql(Val(System.Text.RegularExpressions.Regex.Match(CadFolioFin, "^\d+").Value))
+            cadfolioini = NumeroSql(Val(ClsFuncionesTK.NumeroDeOrden(cadfolioini)))
+            CadFolioFin = NumeroSql(Val(ClsFuncionesTK.NumeroDeOrden(CadFolioFin)))
 
             ''validar texto vacío
             If txtImporte.Text = "" Then

@@ -221,7 +221,7 @@ Partial Public Class FrmCos08
             Dim folioite As String = iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=3 AND ctipodoc=1000", "S").Trim 'para buscar el tipodoc de la Orden  de produccion
             Dim ordenini As String = cmbFolioInicio.Text
             ' The folio text ("9081A->OP") starts with the order number.
-            ordenini = CStr(Val(System.Text.RegularExpressions.Regex.Match(ordenini, "^\d+").Value))
+            ordenini = CStr(Val(ClsFuncionesTK.NumeroDeOrden(ordenini)))
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 cmbFolioFin.DataSource = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & ordenini & " AND padre='0' and ent_prod>0", IBase.cGeneral.eTipoQuery.Tabla).Tables(0)
             Else

@@ -277,8 +277,8 @@ Public Class FrmRpEst02
                     Exit Sub
                 End If
                 ' The folio text ("6601R01->OP") starts with the order number, its leading digits.
-                Dim ordenI As String = System.Text.RegularExpressions.Regex.Match(txtOrdInicio.Text, "^\d+").Value
-                Dim ordenF As String = System.Text.RegularExpressions.Regex.Match(txtOrdFin.Text, "^\d+").Value
+                Dim ordenI As String = ClsFuncionesTK.NumeroDeOrden(txtOrdInicio.Text)
+                Dim ordenF As String = ClsFuncionesTK.NumeroDeOrden(txtOrdFin.Text)
 
                 ' Both order numbers must convert with CInt; an empty one throws and is reported by
                 ' the catch.

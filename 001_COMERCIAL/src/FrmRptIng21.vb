@@ -328,9 +328,9 @@ Public Class FrmRptIng21
                 Dim sFolFin As String = cmbFolioFin.Text
 
                 ' The folio text ("6601R01->OP") starts with the order number, its leading digits.
-                sFolIni = System.Text.RegularExpressions.Regex.Match(sFolIni, "^\d+").Value
+                sFolIni = ClsFuncionesTK.NumeroDeOrden(sFolIni)
 
-                sFolFin = System.Text.RegularExpressions.Regex.Match(sFolFin, "^\d+").Value
+                sFolFin = ClsFuncionesTK.NumeroDeOrden(sFolFin)
 
                 ' When start and end are the same order, its ident is matched directly instead of
                 ' the text range.

@@ -98,7 +98,7 @@ Public Class FrmRptPnl01
             If cmbFolioInicio.Items.Count > 0 Then
                 Dim sFolio As String = cmbFolioInicio.Text
                 ' The label ("6601R01->OP") starts with the order number, its leading digits.
-                sFolio = System.Text.RegularExpressions.Regex.Match(sFolio, "^\d+").Value
+                sFolio = ClsFuncionesTK.NumeroDeOrden(sFolio)
                 Dim sVigentes As String
                 If chkActiva.Checked = True Then
                     sVigentes = "bactiva=0"
@@ -146,8 +146,8 @@ Public Class FrmRptPnl01
                     Exit Sub
                 Else
                     Dim sFolioIni, sFolioFin As String
-                    sFolioIni = System.Text.RegularExpressions.Regex.Match(cmbFolioInicio.Text, "^\d+").Value
-                    sFolioFin = System.Text.RegularExpressions.Regex.Match(cmbFolioFin.Text, "^\d+").Value
+                    sFolioIni = ClsFuncionesTK.NumeroDeOrden(cmbFolioInicio.Text)
+                    sFolioFin = ClsFuncionesTK.NumeroDeOrden(cmbFolioFin.Text)
                     ' With the same start and end, the filter uses only the start ident, without
                     ' the bactiva condition.
                     If cmbFolioInicio.Text = cmbFolioFin.Text Then

@@ -66,14 +66,11 @@ Public Class FrmUti01
                     Exit Sub
                 End If
 
-                ' The text before the first "-" is orden plus folio. The concept key read from
-                ' tblconceptostk is stripped from it, and CInt needs what remains to be numeric. A
-                ' label without "-", or a non-numeric remainder, throws, and the catch below
-                ' reports it.
-                Dim sOrdIni As String = txtOrdInicio.Text.Substring(0, txtOrdInicio.Text.IndexOf("-"))
-                Dim sOrdFin As String = txtOrdFin.Text.Substring(0, txtOrdFin.Text.IndexOf("-"))
-                sOrdIni = sOrdIni.Replace(iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ident=3 and ctipodoc=1000", "S"), "")
-                sOrdFin = sOrdFin.Replace(iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ident=3 and ctipodoc=1000", "S"), "")
+                ' The label ("7802X01->OP") starts with the order number, its leading digits. A
+                ' label that does not start with digits leaves CInt an empty text, which throws,
+                ' and the catch below reports it.
+                Dim sOrdIni As String = ClsFuncionesTK.NumeroDeOrden(txtOrdInicio.Text)
+                Dim sOrdFin As String = ClsFuncionesTK.NumeroDeOrden(txtOrdFin.Text)
 
                 If CInt(sOrdIni) > CInt(sOrdFin) Then
                     MsgBox("La orden de producción inicial es mayor a la final", vbOKOnly)
@@ -84,9 +81,9 @@ Public Class FrmUti01
                 ' number, so the order is textual: "100A->OP" sorts before "20A->OP", and a range
                 ' from 20 to 100 can pick up unexpected orders or none.
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,folio,SERIEDOC", "planea_produccion", "WHERE padre='0' and IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) between '" + txtOrdInicio.Text.Replace("'", "''") + "' and '" + txtOrdFin.Text.Replace("'", "''") + "'", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,folio,SERIEDOC", "planea_produccion", "WHERE padre='0' and bcierrecos=0 and IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) between '" + txtOrdInicio.Text.Replace("'", "''") + "' and '" + txtOrdFin.Text.Replace("'", "''") + "'", 0).Tables(0)
                 Else
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,folio,SERIEDOC", "planea_produccion", "WHERE padre='0' and CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END between '" + txtOrdInicio.Text.Replace("'", "''") + "' and '" + txtOrdFin.Text.Replace("'", "''") + "'", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,folio,SERIEDOC", "planea_produccion", "WHERE padre='0' and bcierrecos=0 and CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END between '" + txtOrdInicio.Text.Replace("'", "''") + "' and '" + txtOrdFin.Text.Replace("'", "''") + "'", 0).Tables(0)
                 End If
             ElseIf rdbFecha.Checked = True Then
                 Dim fecha_i As Date = dtpFechaI.Value
@@ -95,7 +92,7 @@ Public Class FrmUti01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     ' TD.fecha is text. Characters 4-5, 1-2 and 7-10 are rearranged before CTOD,
                     ' so "25/03/2024" becomes "03/25/2024".
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,PP.folio,SERIEDOC", "transacciodocto TD INNER JOIN planea_produccion PP ON TD.folio=PP.orden and TD.concep=PP.tipodoc", "padre='0' and concep='OP' AND CTOD(SUBSTR(TD.fecha,4,2)+'/'+SUBSTR(TD.fecha,1,2)+'/'+SUBSTR(TD.fecha,7,4)) between {^" & fecha_i.ToString("yyyy/MM/dd") & "} and {^" & fecha_f.ToString("yyyy/MM/dd") & "}", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,PP.folio,SERIEDOC", "transacciodocto TD INNER JOIN planea_produccion PP ON TD.folio=PP.orden and TD.concep=PP.tipodoc", "padre='0' and bcierrecos=0 and concep='OP' AND CTOD(SUBSTR(TD.fecha,4,2)+'/'+SUBSTR(TD.fecha,1,2)+'/'+SUBSTR(TD.fecha,7,4)) between {^" & fecha_i.ToString("yyyy/MM/dd") & "} and {^" & fecha_f.ToString("yyyy/MM/dd") & "}", 0).Tables(0)
                     Dim dtPlan As DataTable = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,PP.folio,SERIEDOC", "mgw10008 M8 INNER JOIN planea_produccion PP ON M8.cfolio=PP.orden", "WHERE padre='0' and bcierrecos=0 and bactiva=0 AND ciddocum02=2 AND  cfecha between {^" & fecha_i.ToString("yyyy/MM/dd") & "} and {^" & fecha_f.ToString("yyyy/MM/dd") & "}", 0).Tables(0)
                     ' Merge adds the orders found through the document table to those found
                     ' through transacciodocto. DataTable.Merge on a table with no primary key
@@ -105,7 +102,7 @@ Public Class FrmUti01
                     ' Style 103 reads fecha as dd/mm/yyyy. cfecha in the next query is compared
                     ' with yyyyMMdd literals. Both ranges are inclusive and ignore the time of the
                     ' pickers.
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,PP.folio,SERIEDOC", "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden and TD.concep=PP.tipodoc", "where padre='0' and concep='OP' and CONVERT(date, fecha,103) between '" + fecha_i.ToString("yyyy/MM/dd") + "' and '" + fecha_f.ToString("yyyy/MM/dd") + "'", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,PP.folio,SERIEDOC", "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden and TD.concep=PP.tipodoc", "where padre='0' and bcierrecos=0 and concep='OP' and CONVERT(date, fecha,103) between '" + fecha_i.ToString("yyyy/MM/dd") + "' and '" + fecha_f.ToString("yyyy/MM/dd") + "'", 0).Tables(0)
                     Dim dtPlan As DataTable = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,PP.folio,SERIEDOC", "admDocumentos M08 inner join planea_produccion PP on (M08.CFOLIO=PP.orden)", "WHERE padre='0' and bcierrecos=0 and bactiva=0 and tipodoc='P' AND CIDDOCUMENTODE=2 AND  cfecha between '" + fecha_i.ToString("yyyyMMdd") + "' and '" + fecha_f.ToString("yyyyMMdd") + "'", 0).Tables(0)
                     dtPlanea.Merge(dtPlan)
                 End If

@@ -493,17 +493,18 @@ Public Class ConfiguracionTests
         BorraMaquinas()
     End Sub
 
-    ' Validación de movimientos (FrmUti01, por orden): el rango 9701..9702 escogido con las búsquedas
-    ' F3 (la de Desde, vuelta a abrir después de escoger Hasta, aún ofrece 9701); las etapas MA-3 de
-    ' órdenes sin entradas de producción se borran; la orden fuera del rango (9703) queda.
+    ' Validación de movimientos (FrmUti01, por orden): el rango 9701..9703X01 (lote de agrupación X)
+    ' escogido con las búsquedas F3 (la de Desde, vuelta a abrir después de escoger Hasta, aún ofrece
+    ' 9701); las etapas MA-3 de órdenes sin entradas de producción se borran; quedan la orden cerrada
+    ' por costeo (9702, bcierrecos 1) y la de fuera del rango (9704).
     <Fact>
     Public Sub ValidacionDeMovimientosDeFrmUti01RecorreElRangoDeOrdenes()
         AbreEmpresaDemo()
-        Dim borra = Sub() Sql("DELETE FROM planea_produccion WHERE orden IN (9701, 9702, 9703)")
+        Dim borra = Sub() Sql("DELETE FROM planea_produccion WHERE orden IN (9701, 9702, 9703, 9704)")
         borra()
-        For Each orden In {9701, 9702, 9703}
+        For Each orden In {9701, 9702, 9703, 9704}
             Sql("INSERT INTO planea_produccion(padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, bcierrecos, bactiva, ent_prod, salida_act, proceso, cantidad_u) " &
-                "VALUES ('0', @p0, 1, 1, @p1, '', 'OP', '', 0, 0, 0, 0, '', 1), (@p0, @p2, 1, 3, @p1, '', 'OP', '', 0, 0, 0, 0, 'MA-3', 1)", "C" & orden, orden, "M" & orden)
+                "VALUES ('0', @p0, 1, 1, @p1, @p3, 'OP', '', @p4, 0, 0, 0, '', 1), (@p0, @p2, 1, 3, @p1, @p3, 'OP', '', @p4, 0, 0, 0, 'MA-3', 1)", "C" & orden, orden, "M" & orden, If(orden = 9703, "X01", ""), If(orden = 9702, 1, 0))
         Next
         Dim avisos As New List(Of String)
         Dim t = CierraAvisos(avisos)
@@ -512,15 +513,15 @@ Public Class ConfiguracionTests
             frm.Show()
             CType(Campo(frm, "txtOrdInicio"), TextBox).Text = ""   ' la carga propone la primera y la última orden
             CType(Campo(frm, "txtOrdFin"), TextBox).Text = ""
-            For Each paso In {({"9701", "CmdF3M_Click"}), ({"9702", "Button1_Click"}), ({"9701", "CmdF3M_Click"})}
+            For Each paso In {({"9701", "CmdF3M_Click"}), ({"9703", "Button1_Click"}), ({"9701", "CmdF3M_Click"})}
                 Using EligeEnBusqueda(paso(0), avisos)
                     Llama(frm, paso(1), frm, EventArgs.Empty)
                 End Using
             Next
-            Assert.Equal({"9701->OP", "9702->OP"}, {CType(Campo(frm, "txtOrdInicio"), TextBox).Text, CType(Campo(frm, "txtOrdFin"), TextBox).Text})
+            Assert.Equal({"9701->OP", "9703X01->OP"}, {CType(Campo(frm, "txtOrdInicio"), TextBox).Text, CType(Campo(frm, "txtOrdFin"), TextBox).Text})
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
             Pausa(0.5)
-            Assert.Equal({"9703"}, Sql("SELECT orden FROM planea_produccion WHERE proceso = 'MA-3' AND orden IN (9701, 9702, 9703)").Rows.Cast(Of DataRow).Select(Function(r) CStr(CInt(r(0)))).ToArray())
+            Assert.Equal({"9702", "9704"}, Sql("SELECT orden FROM planea_produccion WHERE proceso = 'MA-3' AND orden IN (9701, 9702, 9703, 9704) ORDER BY orden").Rows.Cast(Of DataRow).Select(Function(r) CStr(CInt(r(0)))).ToArray())
             Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos.ToArray())
         Finally
             t.Stop()

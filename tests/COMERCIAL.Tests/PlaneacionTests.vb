@@ -111,7 +111,7 @@ Public Class PlaneacionTests
 
     ' Trabajo: Validación de movimientos (FrmUti01), selección libre: sin entradas del SDK ligadas
     ' (tblplaneamov) lo producido de la orden vuelve a 0; la lista recargada sigue sin la orden 9106,
-    ' cerrada por recosteo.
+    ' cerrada por recosteo, y el rango de fechas de las dos órdenes no la toca (sus 2 producidas quedan).
     <Fact>
     Public Sub ValidacionDeMovimientosRecalculaLoProducido()
         AbreEmpresaDemo()
@@ -127,9 +127,14 @@ Public Class PlaneacionTests
             Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
             Assert.Contains(fuente.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "9102->OP")
             Assert.DoesNotContain(fuente.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "9106->OP")
+            CType(Campo(frm, "dtpFechaI"), DateTimePicker).Value = New Date(2030, 1, 15)
+            Llama(frm, "rdbFecha_Click", frm, EventArgs.Empty)
+            CType(Campo(frm, "dtpFechaF"), DateTimePicker).Value = New Date(2030, 1, 15)
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
         End Using
-        Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos)
+        Assert.Equal({"El proceso terminó de forma satisfactoria", "El proceso terminó de forma satisfactoria"}, avisos)
         Assert.Equal(0D, CDec(Sql("SELECT ent_prod FROM planea_produccion WHERE ident=@p0", ident)(0)(0)))
+        Assert.Equal(2D, CDec(Sql("SELECT ent_prod FROM planea_produccion WHERE orden=@p0", 9106)(0)(0)))
         BorraOrden(9102)
         BorraOrden(9106)
     End Sub

@@ -147,12 +147,10 @@ Public Class FrmRpEst02
                         Exit Sub
                     End If
 
-                    ' The configured clave is removed and the text is cut at the first "-", so
-                    ' only orders from the start onward, compared as text, are offered for the
-                    ' end. Quotes are doubled before the value goes into the SQL literal.
-                    sOrden = sOrden.Replace(iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ctipodoc=1000 and ident=3", "S"), "")
-                    sOrden = sOrden.Substring(0, sOrden.IndexOf("-"))
-                    dtsDatos = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) codigo, cnombrep01 descripcion,ident identificador", "planea_produccion", "where padre='0' and ltrim(str(orden) + SUBSTR(folio, 2,LEN(folio)) + tipodoc)>='" & sOrden.Replace("'", "''") & "' order by orden,folio,tipodoc", 0).Tables(0)
+                    ' The label ("7703Z01->OP") starts with the order number, its leading digits;
+                    ' only orders from that number onward are offered for the end.
+                    sOrden = Val(ClsFuncionesTK.NumeroDeOrden(sOrden)).ToString
+                    dtsDatos = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) codigo, cnombrep01 descripcion,ident identificador", "planea_produccion", "where padre='0' and orden>=" & sOrden & " order by orden,folio,tipodoc", 0).Tables(0)
                 End If
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 If tipo = "inicio" Then
@@ -164,9 +162,8 @@ Public Class FrmRpEst02
                         Exit Sub
                     End If
 
-                    sOrden = sOrden.Replace(iCLSdevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ctipodoc=1000 and ident=3", "S"), "")
-                    sOrden = sOrden.Substring(0, sOrden.IndexOf("-"))
-                    dtsDatos = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc is NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END codigo, cnombrep01 descripcion,ident identificador", "planea_produccion", "where padre='0' and ltrim(str(orden) + SUBSTRING(folio, 2,LEN(folio)) + tipodoc)>='" & sOrden.Replace("'", "''") & "' order by orden,folio,tipodoc", 0).Tables(0)
+                    sOrden = Val(ClsFuncionesTK.NumeroDeOrden(sOrden)).ToString
+                    dtsDatos = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc is NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END codigo, cnombrep01 descripcion,ident identificador", "planea_produccion", "where padre='0' and orden>=" & sOrden & " order by orden,folio,tipodoc", 0).Tables(0)
 
                 End If
             Else

@@ -128,6 +128,7 @@ Public Class ReportesTests
     ' Trabajo: Reporte de estatus (FrmRpEst02) por rango de folios, la segunda orden con folio de
     ' letras: las dos salen (antes la consulta unía orden y folio y lo comparaba con un número), la
     ' fecha va como fecha y el libro escrito no avisa error (ExportarGridAExcel da 0 al exportar).
+    ' Con Desde una orden de otra letra (9565Z01, escogida con F3), la lista Hasta la ofrece.
     <Fact>
     Public Sub EstatusPorRangoDeFoliosListaLasDosOrdenesSinAvisar()
         AbreEmpresaDemo()
@@ -145,6 +146,15 @@ Public Class ReportesTests
                 Dim filas = CType(Campo(frm, "dgvReporte"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
                 Assert.Equal({"9564->OP", "9565-P01-000000001->OP"}, filas.Select(Function(r) CStr(r.Cells(0).Value)))
                 Assert.Equal(New Date(2030, 3, 5), filas(0).Cells(1).Value)
+                Sql("UPDATE planea_produccion SET folio='Z01' WHERE orden=9565")
+                frm.txtOrdInicio.Text = ""   ' la búsqueda parte del texto de la caja
+                For Each boton In {"btnInicio_Click", "btnFin_Click"}
+                    Using EligeEnBusqueda("9565Z01->OP", avisos)
+                        Llama(frm, boton, frm, EventArgs.Empty)
+                    End Using
+                Next
+                Assert.Empty(avisos)
+                Assert.Equal("9565Z01->OP", frm.txtOrdFin.Text)
             End Using
                         End Sub)
         Finally

@@ -199,7 +199,7 @@ Partial Public Class FrmVts08
     Private Sub btnDivProd_Click(sender As Object, e As EventArgs) Handles btnDivProd.Click
         ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "")
         Try
-            If DgvPedidos.RowCount = 0 Then
+            If DgvPedidos.RowCount = 1 Then
                 If DgvPedidos.Item(0, 0).Value = "" Then
                     Exit Sub
                 Else
@@ -207,10 +207,9 @@ Partial Public Class FrmVts08
                 End If
             End If
             DgvPedidos.PerformLayout()
-            ' Splitting is allowed only while the order grid has at most one line and its first
-            ' cell is empty, so one product per order can be split; its quantity is always read
-            ' from row 0.
-            If DgvPedidos.RowCount < 2 And DgvPedidos.Item(0, 0).Value = "" Then
+            ' Splitting is allowed only while the order holds a single product: fewer than 3 rows
+            ' and no code in the second row. Its quantity is read from row 0.
+            If DgvPedidos.RowCount < 3 And DgvPedidos.Item(0, 1).Value = "" Then
 
                 If DgvPedidos.Item(Ccantidad.Index, 0).Value <> "" Then
                     ubicaPanel(pnlDivCap)
@@ -358,7 +357,7 @@ Partial Public Class FrmVts08
                     End If
                     If i = CInt(txtDivPart.Text) - 1 Then
                         Dim última As Double = txtDivCant.Text - (cantidad_por_partida * i)
-                        If Math.Round(última, 2) = Math.Round(cantidad_por_partida, 6) Then
+                        If Math.Round(última, 6) = Math.Round(cantidad_por_partida, 6) Then
                             dgvDivPart.Rows.Add(cadenavacia, FormatNumber(cantidad_por_partida, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault, TriState.True))
                         Else
                             dgvDivPart.Rows.Add(cadenavacia, FormatNumber(cantidad_por_partida + última, OdbConnection.iDecimalesUnidades))

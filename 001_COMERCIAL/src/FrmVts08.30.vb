@@ -6,9 +6,11 @@ Partial Public Class FrmVts08
 
     Private Sub ToolStripButton9_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         Try
-            ' The current line is removed first, and the split lines are written back in its
-            ' place.
-            Me.DgvPedidos.Rows.RemoveAt(Me.DgvPedidos.CurrentRow.Index)
+            ' The empty trailing row is removed; the first split quantity goes into the product's
+            ' row 0 and the split lines after it copy row 0.
+            If DgvPedidos.Item(Ccodigo.Index, DgvPedidos.RowCount - 1).Value = "" Then
+                DgvPedidos.Rows.RemoveAt(DgvPedidos.RowCount - 1)
+            End If
             For i As Integer = 0 To Me.dgvDivPart.RowCount - 1
                 If i = 0 Then
                     ' The quantity is set before calculo and totalProd, so the line amounts and

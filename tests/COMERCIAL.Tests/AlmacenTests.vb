@@ -172,7 +172,7 @@ Public Class AlmacenTests
                 Next
                 Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (@p0, 21, 'OP', '')", orden(0))
             Next
-            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, sufijo) VALUES (9403, '', 'OP', '', 'PT001', 'MZ9403', 1, 4, 1)")
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo) VALUES (9403, '', 'OP', '', 'PT001', 'MZ9403', 1, 1, 4, 1)")
             ' La segunda orden se carga sobre la primera, en la misma pantalla.
             For Each conF3 In {True, False}
                 Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAmp03
@@ -208,7 +208,8 @@ Public Class AlmacenTests
     ' sustitutas MZ9406 y MZ9407 (cat_sustitutos, factor 1), cada una con su estructura óptima en kilos
     ' (unidad 2): al sustituir, la mezcla vieja y su hijo salen de planea_produccion y entran la mezcla
     ' nueva (cantidad 5 + merma 5 %, sección 4 y la unidad de su estructura) y sus hijos; la orden la
-    ' muestra como su mezcla y se puede volver a sustituir.
+    ' muestra como su mezcla y se puede volver a sustituir. Un clic en su otra mezcla MZ9409 (sustituta MZ9407) lista
+    ' las sustitutas de ésta, y tras sustituir cada mezcla sale una vez.
     <Fact>
     Public Sub SustitucionDeMezclasCambiaLaMezclaDeLaOrden()
         AbreEmpresaDemo()
@@ -216,6 +217,7 @@ Public Class AlmacenTests
         ' Los hijos de la mezcla entran en el orden (no fijo) de su consulta a estruc_producto: se leen por sección y código.
         Dim plan = Function() Sql("SELECT padre, codigo, idprodu01, seccion, unidad, cantidad FROM planea_produccion WHERE orden = 9405 ORDER BY seccion, codigo").Rows.Cast(Of DataRow).
                        Select(Function(f) String.Join(" ", f.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), CStr(v).Trim)))).ToArray
+        Dim sustitutas = Function(frm As COMERCIAL.FrmAmp03) String.Join(",", frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells("codigoMzS").Value).Trim).OrderBy(Function(c) c))
         Dim sustituye = Sub(frm As COMERCIAL.FrmAmp03, codigo As String)
                             Dim sustituta = frm.dgvMezclasS.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("codigoMzS").Value).Trim = codigo)
                             frm.dgvMezclasS.CurrentCell = sustituta.Cells("codigoMzS")
@@ -227,15 +229,15 @@ Public Class AlmacenTests
                         End Sub
         Try
             BorraOrdenMezcla()
-            For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9405", 9405, 4}, New Object() {"MZ9405", "MP002", 3, 3}}
+            For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9405", 9405, 4}, New Object() {"MZ9405", "MP002", 3, 3}, New Object() {"PT001", "MZ9409", 9409, 4}}
                 Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, mrp, cidmovim01, serie, cfechaex01, finicial, ffinal) " &
                     "VALUES (9405, 'D01-000000001', 'OP', '', @p0, @p1, @p2, @p2, @p3, '1', 1, 5, 'SMZ', 0, 0, 0, '', '20261231', '2026/12/01', '2026/12/02')", renglon(0), renglon(1), renglon(2), renglon(3))
             Next
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9405, 21, 'OP', '')")
             ' La mezcla con su fecha (CFECCOSEX1), que el anfitrión siempre llena.
-            Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CFECCOSEX1) VALUES (9405, 'MZ9405', 'MEZCLA UNO', '20261231'), (9406, 'MZ9406', 'MEZCLA DOS', '20261231'), (9407, 'MZ9407', 'MEZCLA TRES', '20261231')")
+            Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CFECCOSEX1) VALUES (9405, 'MZ9405', 'MEZCLA UNO', '20261231'), (9406, 'MZ9406', 'MEZCLA DOS', '20261231'), (9407, 'MZ9407', 'MEZCLA TRES', '20261231'), (9409, 'MZ9409', 'MEZCLA CUATRO', '20261231')")
             Sql("INSERT INTO procesos (clave, nombre, merma) VALUES ('SMZ', 'SUSTITUCION DE MEZCLA', 0.05)")
-            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 9405, 9406, 1), (1, 9405, 9407, 1)")
+            Sql("INSERT INTO cat_sustitutos (cidprodu01, cidprodu02, cidprodu03, factor) VALUES (1, 9405, 9406, 1), (1, 9405, 9407, 1), (1, 9409, 9407, 1)")
             For Each renglon In {New Object() {"0", "MZ-9406", 9406, 1, 1}, New Object() {"MZ-9406", "MP001", 2, 3, 0.6}, New Object() {"MZ-9406", "MP002", 3, 3, 0.4},
                                  New Object() {"0", "MZ-9407", 9407, 1, 1}, New Object() {"MZ-9407", "MP001", 2, 3, 0.8}, New Object() {"MZ-9407", "MP002", 3, 3, 0.2}}
                 Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, lineas, rh, comp_mt, unidad, cantidad, proceso, n_optimo, peso_u, peso_c, rango) " &
@@ -245,12 +247,17 @@ Public Class AlmacenTests
                 Espera(Function() Not frm.BackgroundWorker1.IsBusy AndAlso frm.tstSustituir.Enabled)
                 frm.txtCProduccion.Text = "9405D01-000000001->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                frm.dgvMezclas.CurrentCell = frm.dgvMezclas.Item("codigoM", 1)
+                Assert.Equal("MZ9407,MZ9409", sustitutas(frm))
+                frm.dgvMezclas.CurrentCell = frm.dgvMezclas.Item("codigoM", 0)
+                Assert.Equal("MZ9405,MZ9406,MZ9407", sustitutas(frm))
                 sustituye(frm, "MZ9406")
-                Assert.Equal({"0 PT001 1 1 1 5", "MZ-9406 MP001 2 3 2 3.15", "MZ-9406 MP002 3 3 2 2.1", "PT001 MZ-9406 9406 4 2 5.25"}, plan())
+                Assert.Equal({"0 PT001 1 1 1 5", "MZ-9406 MP001 2 3 2 3.15", "MZ-9406 MP002 3 3 2 2.1", "PT001 MZ-9406 9406 4 2 5.25", "PT001 MZ9409 9409 4 1 5"}, plan())
+                Assert.Equal("MZ9405,MZ9406,MZ9407", sustitutas(frm))
                 sustituye(frm, "MZ9407")
             End Sub)
             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-            Assert.Equal({"0 PT001 1 1 1 5", "MZ-9407 MP001 2 3 2 4.2", "MZ-9407 MP002 3 3 2 1.05", "PT001 MZ-9407 9407 4 2 5.25"}, plan())
+            Assert.Equal({"0 PT001 1 1 1 5", "MZ-9407 MP001 2 3 2 4.2", "MZ-9407 MP002 3 3 2 1.05", "PT001 MZ-9407 9407 4 2 5.25", "PT001 MZ9409 9409 4 1 5"}, plan())
         Finally
             BorraOrdenMezcla()
         End Try
@@ -259,9 +266,9 @@ Public Class AlmacenTests
     Private Shared Sub BorraOrdenMezcla()
         Sql("DELETE FROM planea_produccion WHERE orden = 9405")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9405")
-        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9405, 9406, 9407)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9405, 9406, 9407, 9409)")
         Sql("DELETE FROM procesos WHERE clave = 'SMZ'")
-        Sql("DELETE FROM cat_sustitutos WHERE cidprodu02 = 9405")
+        Sql("DELETE FROM cat_sustitutos WHERE cidprodu02 IN (9405, 9409)")
         Sql("DELETE FROM estruc_producto WHERE codigo IN ('MZ-9406', 'MZ-9407') OR padre IN ('MZ-9406', 'MZ-9407')")
     End Sub
 

@@ -129,7 +129,7 @@ Partial Public Class FrmAmp02
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 dtTodosDatos = ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOP01,M5.CNOMBREP01,PP.IDPRODU01,ident", "PLANEA_PRODUCCION PP INNER JOIN MGW10005 M5 ON M5.CIDPRODU01 = PP.IDPRODU01 ", "WHERE Ident=" & cIDENTsaliente & " ORDER BY CCODIGOP01").Tables(0)
                             Else
-                                dtTodosDatos = ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,PP.IDPRODU01,ident", "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE Ident=" & cIDENTsaliente & " ORDER BY m5.CCODIGOPRODUCTO").Tables(0)
+                                dtTodosDatos = ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO CCODIGOP01,M5.CNOMBREPRODUCTO CNOMBREP01,PP.IDPRODU01,ident", "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON M5.CIDPRODUCTO = PP.IDPRODU01", "WHERE Ident=" & cIDENTsaliente & " ORDER BY m5.CCODIGOPRODUCTO").Tables(0)
                             End If
 
                             Dim drBuscaRegistrosTMP() As DataRow
@@ -177,6 +177,7 @@ Partial Public Class FrmAmp02
                 End If
             End If
         Catch ex As Exception
+            textoMSG = ex.Message
             MessageBox.Show((ex.Message))
         End Try
     End Sub

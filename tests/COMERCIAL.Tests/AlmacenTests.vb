@@ -290,19 +290,34 @@ Public Class AlmacenTests
         Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='OP'", orden)
         Sql("DELETE FROM cat_sustitutos WHERE cidprodu01=1 AND cidprodu02 IN (2, 3) AND cidprodu03 IN (2, 3, 9402)")
-        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9402")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9402, 9408)")
     End Sub
 
     ' Trabajo: FrmAmp02 Sustituir, desde el menú (abre dentro de la pantalla). La orden se carga por su clave; cada materia prima que
     ' se elige lista sus sustitutos; al sustituir MP001 por MP9402 planea_produccion queda con el producto
-    ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos.
+    ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos. En la orden 9408, con la mezcla
+    ' MZ9408 (sección 4) y sus materias primas de 2.5, MP001 se sustituye igual; una sustitución que falla (su renglón
+    ' ya no está) no dice que terminó.
     <Fact>
     Public Sub SustitucionDeMateriaPrimaCambiaElProductoDeLaOrden()
         AbreEmpresaDemo()
+        BorraOrdenSustitucion(9408)
         SiembraOrdenSustitucion(9402)
+        For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9408", 9408, 4}, New Object() {"MZ9408", "MP001", 2, 3}, New Object() {"MZ9408", "MP002", 3, 3}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cnombrep01, cantidad, reservado, salida_act, bcierrecos) " &
+                "VALUES (9408, 'K01', 'OP', '', @p0, @p1, @p2, @p2, @p3, 1, @p1, 2.5, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3))
+        Next
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9408, 21, 'OP', '')")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9408, 'MZ9408', 'MEZCLA 9408')")
         Dim avisos As New List(Of String)
         Dim elige = Sub(grid As DataGridView, columna As String, codigo As String) grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value).Trim = codigo).Cells(columna)
         Dim codigos = Function(grid As DataGridView, columna As String) String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value).Trim).OrderBy(Function(c) c))
+        Dim sustituye = Sub(frm As COMERCIAL.FrmAmp02, mp As String, sustituto As String)
+                            elige(frm.dgvMP, "codigoMP", mp)
+                            elige(frm.dgvMPS, "codigoMPS", sustituto)
+                            frm.tstSustituir.PerformClick()
+                            Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso Not frm.lblMensajes.Text.StartsWith("Espere"))
+                        End Sub
         Try
             EnLaOpcion(Of COMERCIAL.FrmAmp02)("M40004", avisos, Sub(frm)
                 ' Abre a su tamaño, como las demás pantallas: no crece hasta los paneles que el diseño deja en x 2890.
@@ -313,20 +328,29 @@ Public Class AlmacenTests
                 Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
                 elige(frm.dgvMP, "codigoMP", "MP001")
                 Assert.Equal("MP001,MP002,MP9402", codigos(frm.dgvMPS, "codigoMPS"))
-                elige(frm.dgvMPS, "codigoMPS", "MP9402")
-                frm.tstSustituir.PerformClick()
-                Espera(Function() Not frm.BackgroundWorker2.IsBusy AndAlso Not frm.lblMensajes.Text.StartsWith("Espere"))
+                sustituye(frm, "MP001", "MP9402")
                 Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
                 ' RunWorkerCompleted vuelve a cargar la materia prima de la orden.
                 Assert.Equal("MP002,MP9402", codigos(frm.dgvMP, "codigoMP"))
                 elige(frm.dgvMP, "codigoMP", "MP002")
                 Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
+                frm.txtCProduccion.Text = "9408K01->OP"
+                Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
+                Assert.Equal("MZ9408", codigos(frm.dgvMezclas, "codigoM"))
+                sustituye(frm, "MP001", "MP9402")
+                Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
+                Assert.Equal("MP002,MP9402", codigos(frm.dgvMP, "codigoMP"))
                 Assert.Empty(avisos)
+                Sql("DELETE FROM planea_produccion WHERE orden=9408 AND codigo='MP002'")
+                sustituye(frm, "MP002", "MP001")
+                Assert.NotEqual("Proceso terminado... Puede continuar", frm.lblMensajes.Text)
+                Assert.Single(avisos)
             End Sub)
-            Dim dt = Sql("SELECT codigo, idprodu01, cnombrep01 FROM planea_produccion WHERE orden=@p0 AND seccion=3 ORDER BY codigo", 9402)
-            Assert.Equal({"MP001|9402|MATERIA PRIMA SUSTITUTA", "MP002|3|MATERIA PRIMA DOS"}, dt.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+            Dim dt = Sql("SELECT orden, codigo, idprodu01, cnombrep01 FROM planea_produccion WHERE orden IN (9402, 9408) AND seccion=3 ORDER BY orden, codigo")
+            Assert.Equal({"9402|MP001|9402|MATERIA PRIMA SUSTITUTA", "9402|MP002|3|MATERIA PRIMA DOS", "9408|MP001|9402|MATERIA PRIMA SUSTITUTA"}, dt.Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
         Finally
             BorraOrdenSustitucion(9402)
+            BorraOrdenSustitucion(9408)
         End Try
     End Sub
 

@@ -162,10 +162,10 @@ Partial Public Class FRMPLN05
                         sumaa = 0
                         ' Array.IndexOf returns the first index holding the lowest sufijo. For
                         ' codigoP {A,B,A}, sufijo {2,1,3} and cidmovim01 {10,11,12}, the code
-                        ' compared is B and the list becomes {10,12}.
+                        ' compared is B and the list becomes {11}.
                         Dim codigocomparar As String = grupoComponente.codigoP(Array.IndexOf(grupoComponente.sufijo, grupoComponente.sufijo.Min))
                         For Each codigo As String In grupoComponente.codigoP
-                            If codigo <> codigocomparar Then
+                            If codigo = codigocomparar Then
                                 lstComponentesCidmovim.Add(grupoComponente.cidmovim01(sumaa))
                             End If
                             sumaa = sumaa + 1
@@ -196,13 +196,13 @@ Partial Public Class FRMPLN05
                     ' numbers were given.
                     listaPadres.Add(codigoP.Trim)
 
-                    ' The exclusion list is rebuilt for the chosen component, because the one from
+                    ' The list is rebuilt for the chosen component, because the one from
                     ' the scoring loop belongs to the last candidate tried.
                     lstComponentesCidmovim.Clear()
                     sumaa = 0
                     Dim codcomparar As String = listaComponentes.Single.codigoP(Array.IndexOf(listaComponentes.Single.sufijo, listaComponentes.Single.sufijo.Min))
                     For Each codigo As String In listaComponentes.Single.codigoP
-                        If codigo <> codcomparar Then
+                        If codigo = codcomparar Then
                             lstComponentesCidmovim.Add(listaComponentes.Single.cidmovim01(sumaa))
                         End If
                         sumaa = sumaa + 1

@@ -308,7 +308,8 @@ Public Class PlaneacionTests
     ' Trabajo: agrupación de órdenes (FRMPLN05), camino SQL: Nuevo, marcar con un clic la partida de PT001 de los
     ' pedidos 9628 (3 piezas) y 9629 (4), cada uno de dos partidas (la segunda de MP001) con un renglón de
     ' seguimiento por partida, como los deja Liberación: cada partida sale una vez, una fila agrupada de 7
-    ' con su componente; Aceptar los agrupa en la orden 9628 (movdestino de sus renglones del plan).
+    ' con su componente; PT001 lleva en cada pedido su hijo MP002 (sección 2, sufijo 2, como los escribe la explosión),
+    ' que sale en los componentes con 0.5 por pieza; Aceptar los agrupa en la orden 9628 (movdestino de sus renglones del plan).
     <Fact>
     Public Sub AgrupacionDeDosPedidosDelMismoProductoSeGuarda()
         AbreEmpresaDemo()
@@ -318,7 +319,8 @@ Public Class PlaneacionTests
             Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1), (@p0 + 10, @p0, 2, 1.5)", folio, folio - 9625)
             Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 20, 'P', '', 1), (@p0, 20, 'P', '', 2)", folio)
             Sql("INSERT INTO planea_produccion (padre, codigo, producto, idprodu01, seccion, sufijo, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc, cnombrep01, totalprod, proceso) " &
-                "VALUES ('0', 'PT001', 'PT001', 1, 1, 1, @p0, '', @p0, 0, 'P', '', 'PRODUCTO TERMINADO UNO', @p1, ''), ('0', 'MP001', 'MP001', 2, 1, 1, @p0, '', @p0 + 10, 0, 'P', '', 'MATERIA PRIMA UNO', 1.5, '')", folio, folio - 9625)
+                "VALUES ('0', 'PT001', 'PT001', 1, 1, 1, @p0, '', @p0, 0, 'P', '', 'PRODUCTO TERMINADO UNO', @p1, ''), ('0', 'MP001', 'MP001', 2, 1, 1, @p0, '', @p0 + 10, 0, 'P', '', 'MATERIA PRIMA UNO', 1.5, ''), " &
+                "('PT001', 'MP002', 'MP002', 3, 2, 2, @p0, '', @p0, 0, 'P', '', 'MATERIA PRIMA DOS', @p1 / 2.0, '')", folio, folio - 9625)
         Next
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN05
@@ -344,13 +346,13 @@ Public Class PlaneacionTests
             Dim componentes As DataGridView = CType(Campo(frm, "dgvComponentes"), DataGridView)
             Assert.Empty(avisos)
             Assert.Equal({"9628, 9629 MP001 3", "9628, 9629 PT001 7"}, agrupado.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value & " " & CDec(r.Cells(3).Value)).OrderBy(Function(c) c).ToArray)
-            Assert.Equal({"MP001 3", "PT001 7"}, componentes.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & CDbl(r.Cells(2).Value)).OrderBy(Function(c) c).ToArray)
+            Assert.Equal({"MP001 3", "MP002 3.5", "PT001 7"}, componentes.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & CDbl(r.Cells(2).Value)).OrderBy(Function(c) c).ToArray)
             CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value = New Date(2030, 1, 15)
             Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso agrupado.Rows.Count = 0)
             Assert.Equal("Se agruparon las órdenes en la orden 9628", CType(Campo(frm, "lblMensajes"), Label).Text)
         End Using
-        Assert.Equal(4, CInt(Sql("SELECT COUNT(*) FROM planea_produccion WHERE orden IN (9628, 9629) AND movdestino=9628")(0)(0)))
+        Assert.Equal(6, CInt(Sql("SELECT COUNT(*) FROM planea_produccion WHERE orden IN (9628, 9629) AND movdestino=9628")(0)(0)))
         BorraPedidos()
     End Sub
 

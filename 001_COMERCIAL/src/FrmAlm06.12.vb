@@ -105,10 +105,11 @@ Partial Public Class FrmAlm06
                 ' Rows with zero or negative units are not distributed.
                 If CDbl(dgvCapas.Item(4, i).Value) > 0 Then
                     ' The label picks between the lot layout and the import-record layout, and
-                    ' their column positions differ.
+                    ' their column positions differ. A lot starts with iPartida 0: it goes out on its
+                    ' order's movement (documentoAltonivel matches order, product and warehouse).
                     If lblCapa.Text = "Asignación de Lotes" Then
                         OdbConnection.lstCapas.Add(New OdbConnection.clsCapas() With {.sNumeroLote = dgvCapas.Item(0, i).Value, .sFechaFabricacion = dgvCapas.Item(1, i).Value, .sFechaCaducidad = dgvCapas.Item(2, i).Value, .dUnidades = dgvCapas.Item(4, i).Value,
-                                               .sCodigoP = dgvMateriaPrima.Item(0, iRenEnter).Value, .sCodigoA = dgvMateriaPrima.Item(2, iRenEnter).Value, .iIdCapas = dgvCapas.Item(5, i).Value, .sOrdProd = ordprod})
+                                               .sCodigoP = dgvMateriaPrima.Item(0, iRenEnter).Value, .sCodigoA = dgvMateriaPrima.Item(2, iRenEnter).Value, .iIdCapas = dgvCapas.Item(5, i).Value, .sOrdProd = ordprod, .iPartida = 0})
                     Else
                         OdbConnection.lstCapas.Add(New OdbConnection.clsCapas() With {.sPedimento = dgvCapas.Item(7, i).Value, .sFechaPedimento = dgvCapas.Item(1, i).Value, .sAduana = dgvCapas.Item(8, i).Value, .dUnidades = dgvCapas.Item(4, i).Value,
                                                .sCodigoP = dgvMateriaPrima.Item(3, iRenEnter).Value, .sCodigoA = dgvMateriaPrima.Item(4, iRenEnter).Value, .iIdCapas = dgvCapas.Item(16, i).Value, .sOrdProd = ordprod})

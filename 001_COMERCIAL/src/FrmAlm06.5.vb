@@ -238,7 +238,6 @@ Partial Public Class FrmAlm06
                                                         If OdbConnection.lstCapas.Item(dimReal).sCodigoP = dtsDatos.Rows.Item(i).Item(1).ToString.Trim And UCase(OdbConnection.lstCapas.Item(dimReal).sOrdProd) = dtsDatos.Rows.Item(i).Item(0).ToString.Trim Then
                                                             dgvDistribucion.Rows.Add(dtsDatos.Rows.Item(i).Item(0).ToString.Trim, dtsDatos.Rows.Item(i).Item(1).ToString.Trim, dtsDatos.Rows.Item(i).Item(2).ToString.Trim, FormatNumber(totSal, OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.True), OdbConnection.lstCapas.Item(dimReal).dUnidades, dgvMateriaPrima.Item(2, cpo).Value, dtsDatos.Rows.Item(i).Item(3).ToString.Trim, dtsDatos.Rows.Item(i).Item(4).ToString.Trim)
                                                             capacidadEspacio = CDbl(OdbConnection.lstCapas.Item(dimReal).sCostoCapa)
-                                                            OdbConnection.lstCapas.Item(dimReal).iPartida = dgvDistribucion.Rows.Count * 1
                                                             If willBandera = 4 Then
                                                                 Exit For
                                                             End If
@@ -264,7 +263,6 @@ Partial Public Class FrmAlm06
                                                         If OdbConnection.lstCapas.Item(dimReal).sCodigoP = dtsDatos.Rows.Item(i).Item(1).ToString.Trim And UCase(OdbConnection.lstCapas.Item(dimReal).sOrdProd) = dtsDatos.Rows.Item(i).Item(0).ToString.Trim Then
                                                             dgvDistribucion.Rows.Add(dtsDatos.Rows.Item(i).Item(0).ToString.Trim, dtsDatos.Rows.Item(i).Item(1).ToString.Trim, dtsDatos.Rows.Item(i).Item(2).ToString.Trim, FormatNumber(totSal, OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.True), OdbConnection.lstCapas.Item(dimReal).dUnidades, dgvMateriaPrima.Item(2, cpo).Value, dtsDatos.Rows.Item(i).Item(3).ToString.Trim, dtsDatos.Rows.Item(i).Item(4).ToString.Trim)
                                                             capacidadEspacio = CDbl(OdbConnection.lstCapas.Item(dimReal).sCostoCapa)
-                                                            OdbConnection.lstCapas.Item(dimReal).iPartida = dgvDistribucion.Rows.Count * 4
                                                             If willBandera = 4 Then
                                                                 Exit For
                                                             End If

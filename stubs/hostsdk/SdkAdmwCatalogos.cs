@@ -93,6 +93,7 @@ namespace HostSdk
                 });
                 Inserta("admMovimientosCapas", new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase)
                 { { "CIDMOVIMIENTO", aIdMovimiento }, { "CIDCAPA", idCapa }, { "CFECHA", m[4] }, { "CUNIDADES", aUnidades } });
+                UnidadesDeCapas(aIdMovimiento);
                 return 0;
             });
         }
@@ -115,8 +116,21 @@ namespace HostSdk
                     return ErrCapa;
                 Inserta("admMovimientosCapas", new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase)
                 { { "CIDMOVIMIENTO", aIdMovimiento }, { "CIDCAPA", aIdCapa }, { "CFECHA", m[4] }, { "CUNIDADES", aUnidades } });
+                UnidadesDeCapas(aIdMovimiento);
                 return 0;
             });
+        }
+
+        /// <summary>
+        /// A movement with layers (created with 0 units, as the program does for lots and customs
+        /// records) takes the sum of its layers' units, and the stock follows it.
+        /// </summary>
+        static void UnidadesDeCapas(int idMov)
+        {
+            Existencia(idMov, -1);
+            Ejecuta("UPDATE admMovimientos SET CUNIDADES = (SELECT SUM(CUNIDADES) FROM admMovimientosCapas WHERE CIDMOVIMIENTO = @p0) " +
+                    "WHERE CIDMOVIMIENTO = @p0", idMov);
+            Existencia(idMov, 1);
         }
 
         static object FechaOpcional(string valor)

@@ -593,6 +593,78 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' Trabajo: FrmAlm06 por lotes, desde el menú, en una empresa de identificador D: MP001 por lotes (LT9470A 5,
+    ' LT9470B 2) en las órdenes 9470D01 (10) y 9473D01 (6). Rango de folios, Filtrar; el panel de lotes toma
+    ' 3.5 y 1.25, Aceptar reparte 2.97 / 1.78 y Guardar saca del host las unidades de cada orden y de cada lote.
+    <Fact>
+    Public Sub DistribucionDeSalidasPorLotesSacaLosLotesDelHost()
+        AbreEmpresaDemo()
+        SiembraOrden9470()
+        Sql("DELETE FROM planea_produccion WHERE orden=9473")
+        Sql("UPDATE planea_produccion SET folio='D01' WHERE orden=9470")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+            "SELECT 9473, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, CASE WHEN seccion=3 THEN 6 ELSE cantidad END, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo FROM planea_produccion WHERE orden=9470")
+        Dim anterior As DataTable = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
+        If anterior.Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'D', 'Identificador de empresa', 1000)") Else Sql("UPDATE tblconceptostk SET clave='D' WHERE ident=3 AND ctipodoc=1000")
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CTIPOEXISTENCIA, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 2, 1, 1, 7)")
+        Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=17 WHERE CIDPRODUCTO=2")
+        For Each lote In {New Object() {9470, "LT9470A", 5}, New Object() {9471, "LT9470B", 2}}
+            Sql("INSERT INTO admCapasProducto (CIDCAPA, CIDPRODUCTO, CIDALMACEN, CTIPOCAPA, CNUMEROLOTE, CEXISTENCIA, CFECHA, CFECHAFABRICACION, CFECHACADUCIDAD) VALUES (@p0, 2, 1, 3, @p1, @p2, '20260101', '20260101', '20301231')", lote)
+            Sql("INSERT INTO admMovimientosCapas (CIDMOVIMIENTO, CIDCAPA, CFECHA, CUNIDADES) VALUES (0, @p0, '20260101', @p1)", lote(0), lote(2))
+        Next
+        Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
+        Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9470"
+        Sql("INSERT INTO tblconceptostk (ident, clave, ctipodoc) VALUES (9470, '3,', 1000)")
+        OdbConnection.iDecimalesUnidades = 2
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of COMERCIAL.FrmAlm06)("M40009", avisos, Sub(frm)
+                    Using EligeEnBusqueda("3", avisos)
+                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                    End Using
+                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    frm.rdbFolio.PerformClick()
+                    frm.cmbFolioInicio.SelectedItem = "9470D01->OP"
+                    frm.cmbFolioFin.SelectedIndex = frm.cmbFolioFin.FindStringExact("9473D01->OP")
+                    Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                    Dim mp As DataGridViewRow = frm.dgvMateriaPrima.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "MP001")
+                    frm.dgvMateriaPrima.CurrentCell = mp.Cells(3)
+                    Llama(frm, "dgvMateriaPrima_CellBeginEdit", frm.dgvMateriaPrima, New DataGridViewCellCancelEventArgs(3, mp.Index))
+                    For Each r As DataGridViewRow In frm.dgvCapas.Rows
+                        If CStr(r.Cells(0).Value) = "LT9470A" Then r.Cells(4).Value = "3.5"
+                        If CStr(r.Cells(0).Value) = "LT9470B" Then r.Cells(4).Value = "1.25"
+                    Next
+                    Llama(frm, "tsbAceptaLote_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Assert.Equal({"9470D01->OP|2.97", "9473D01->OP|1.78"}, frm.dgvDistribucion.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "|" & CDbl(r.Cells(4).Value)).ToArray)
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                End Sub)
+            End Sub)
+            Dim filas = Function(t As DataTable) t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim & "|" & CDbl(r(1))).ToArray
+            ' Cada salida lleva los dos lotes de su orden (2.19 + 0.78, 1.31 + 0.47) y cada lote baja lo tomado.
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal({"9470D01->OP|2.97", "9473D01->OP|1.78"}, filas(Sql("SELECT CTEXTOEXTRA1, CUNIDADES FROM admMovimientos WHERE CIDDOCUMENTO > @p0 ORDER BY CIDMOVIMIENTO", ultimo)))
+            Assert.Equal({"LT9470A|1.5", "LT9470B|0.75"}, filas(Sql("SELECT CNUMEROLOTE, CEXISTENCIA FROM admCapasProducto WHERE CIDCAPA IN (9470, 9471) ORDER BY CIDCAPA")))
+        Finally
+            Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
+            Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
+            Sql("DELETE FROM admMovimientosCapas WHERE CIDCAPA IN (9470, 9471)")
+            Sql("DELETE FROM admCapasProducto WHERE CIDCAPA IN (9470, 9471)")
+            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO=2")
+            Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=1 WHERE CIDPRODUCTO=2")
+            Sql("DELETE FROM planea_produccion WHERE orden IN (9470, 9473)")
+            Sql("DELETE FROM tblconceptostk WHERE ident=9470 AND ctipodoc=1000")
+            OdbConnection.iDecimalesUnidades = 0
+            If anterior.Rows.Count = 0 Then Sql("DELETE FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000") Else Sql("UPDATE tblconceptostk SET clave=@p0 WHERE ident=3 AND ctipodoc=1000", anterior(0)(0))
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
+        End Try
+    End Sub
+
     ' Trabajo: FrmAlm07 Entradas por devolución. La orden 9471 (OP registrada en transacciodocto)
     ' consumió 10 de cada materia prima; se buscan sus órdenes, se elige la 9471, se analiza, se
     ' devuelven 4 de MP001 y 3 de MP002 y Guardar asienta la entrada del concepto 1, que Modificación

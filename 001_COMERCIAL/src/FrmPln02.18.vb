@@ -37,10 +37,9 @@ Partial Public Class FrmPln02
             End Select
 
 #Enable Warning BC42016 ' Conversión implícita de "Decimal" a "Double".
-            ' The text is split on carriage returns. Index 11 is the highest piece read, so fewer
-            ' than 12 pieces raise an exception, which the Catch below shows to the user. Piece 0
-            ' is never read.
-            sDatos = sCadena.Split(Chr(13))
+            ' The callers join eight header fields with "|": company, lot, product code, product
+            ' name, customer, the order's extra text (shown as OC CLIENTE), order date and series.
+            sDatos = sCadena.Split("|"c)
             ' All content goes on this newly added sheet, which then becomes the active one.
             xlHoja = xlLibro.Worksheets.Add
             xlHoja.Activate()
@@ -55,7 +54,7 @@ Partial Public Class FrmPln02
                 .Font.Size = 9
                 .Font.Bold = True
             End With
-            xlHoja.Cells(2, 10) = sDatos(11)
+            xlHoja.Cells(2, 10) = sDatos(0)
 
             xlHoja.Cells(4, 1) = "ORDEN DE PRODUCCIÓN"
             With xlHoja.Range("A5:C5")
@@ -66,7 +65,7 @@ Partial Public Class FrmPln02
             End With
             xlHoja.Cells(5, 1) = sDatos(1)
             xlHoja.Cells(5, 7) = "Serie"
-            xlHoja.Cells(5, 10) = sDatos(2)
+            xlHoja.Cells(5, 10) = sDatos(7)
 
             xlHoja.Cells(7, 1) = "INFORMACIÓN DEL PEDIDO"
             With xlHoja.Range("A7:j7")
@@ -77,23 +76,23 @@ Partial Public Class FrmPln02
             'PRIMERA FILA
             xlHoja.Cells(8, 1) = "Clave"
             xlHoja.Range("A8:A8").BorderAround2()
-            xlHoja.Cells(8, 2) = sDatos(3)
+            xlHoja.Cells(8, 2) = sDatos(2)
             xlHoja.Range("B8:D8").BorderAround2(, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
-            xlHoja.Cells(8, 5) = sDatos(4)
+            xlHoja.Cells(8, 5) = sDatos(3)
             xlHoja.Range("E8:H8").BorderAround2(, Excel.XlBorderWeight.xlThick)
             xlHoja.Cells(8, 9) = "F. Cliente"
             xlHoja.Range("I8:I8").BorderAround2(, Excel.XlBorderWeight.xlThin)
-            xlHoja.Cells(8, 10) = sDatos(5)
+            xlHoja.Cells(8, 10) = sDatos(6)
             xlHoja.Range("J8:J8").BorderAround2(, Excel.XlBorderWeight.xlThin, 41)
 
             'SEGUNDA FILA
             xlHoja.Cells(9, 1) = "Cliente"
             xlHoja.Range("A9:A9").BorderAround2(, Excel.XlBorderWeight.xlThin)
-            xlHoja.Cells(9, 2) = sDatos(6)
+            xlHoja.Cells(9, 2) = sDatos(4)
             xlHoja.Range("B9:J9").BorderAround2()
             xlHoja.Cells(9, 9) = "OC CLIENTE"
             xlHoja.Range("I9:I9").BorderAround2(, Excel.XlBorderWeight.xlThick)
-            xlHoja.Cells(9, 10) = sDatos(7)
+            xlHoja.Cells(9, 10) = sDatos(5)
             xlHoja.Range("J9:J9").BorderAround2(, Excel.XlBorderWeight.xlThick)
 
             xlHoja.Cells(10, 1) = "OBSERVACIONES DE INGENIERIA"

@@ -11,15 +11,15 @@ Partial Public Class FrmCos01
 
     Private Sub actCostoRealMp()
 
-        For J As Integer = 0 To iTotalNodos - 2 Step 1
+        For J As Integer = 0 To iTotalNodos - 1 Step 1
             Dim CveProducto As String = dtvPlanea(0, J).Value
             Dim NomProducto As String = dtvPlanea(1, J).Value
-            Dim Precio_C_Prod As String = dtvPlanea(8, J).Value
-            For L As Integer = 0 To dgvMateriaPrima.RowCount - 2 Step 1
-                If dgvMateriaPrima.Item(2, L).Value = CveProducto Then
-                    dgvMateriaPrima.Item(3, L).Value = NomProducto
-                    dgvMateriaPrima.Item(1, L).Value = Precio_C_Prod
-                    dgvMateriaPrima.Item(4, L).Value = dgvMateriaPrima.Item(6, L).Value * dgvMateriaPrima.Item(7, L).Value
+            Dim Precio_C_Prod As String = dtvPlanea(4, J).Value
+            For L As Integer = 0 To dgvMateriaPrima.RowCount - 1 Step 1
+                If dgvMateriaPrima.Item(0, L).Value = CveProducto Then
+                    dgvMateriaPrima.Item(1, L).Value = NomProducto
+                    dgvMateriaPrima.Item(4, L).Value = Precio_C_Prod
+                    dgvMateriaPrima.Item(5, L).Value = dgvMateriaPrima.Item(2, L).Value * dgvMateriaPrima.Item(4, L).Value
                     Exit For
                 End If
             Next

@@ -400,14 +400,15 @@ Public Class CostosTests
     End Sub
 
     ' Trabajo (Simulador, Costo Real por rango, desde el menú): de 9744E01 (60.5) a 9748E01 (30.25), con
-    ' sus entradas ("…->OP") y dos componentes más con estructura, Calcular deja un libro con una hoja por
-    ' orden; en la de 9748E01 la resina es 0.5 x 30.25 + 5 % (15.88, a 2 decimales) y el total del factor
-    ' abarca los dos renglones de materia prima.
+    ' sus entradas ("…->OP"), dos componentes más con estructura y en su plan las dos materias primas,
+    ' Calcular deja un libro con una hoja por orden; en la de 9748E01 la resina es 0.5 x 30.25 + 5 % (15.88,
+    ' a 2 decimales), cada materia con su último costo (4.25 y 10.4) y el total del factor abarca los dos
+    ' renglones de materia prima.
     <Fact>
     Public Sub SimuladorCalculaYExportaUnRangoDeOrdenes()
         AbreEmpresaDemo()
         Dim borra As Action = Sub()
-                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9744, 9748); DELETE FROM planea_produccion WHERE orden IN (9744, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9748, 9749)")
+                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9744, 9748); DELETE FROM planea_produccion WHERE orden IN (9744, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9748, 9749); DELETE FROM admCostosHistoricos WHERE CIDCOSTOH IN (9745, 9747)")
                                   BorraEstructura()
                               End Sub
         borra()
@@ -429,6 +430,10 @@ Public Class CostosTests
             frm.TsbCalcular.PerformClick()
         End Sub)
         borra()
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, seccion, unidad, sufijo, cantidad, proceso, salida_act, cancel_vir, bcierrecos) VALUES " &
+            "(9744, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 30.25, 'P9744', 22.875, 0, 0), (9744, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 12.1, 'P9744', 9.15, 0, 0), " &
+            "(9748, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 15.125, 'P9744', 10.25, 0, 0), (9748, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 6.05, 'P9744', 4.1, 0, 0)")
+        Sql("INSERT INTO admCostosHistoricos (CIDCOSTOH, CIDPRODUCTO, CIDALMACEN, CFECHACOSTOH, CULTIMOCOSTOH) VALUES (9745, 9745, 0, '2020-01-02', 4.25), (9747, 9747, 0, '2020-01-02', 10.4)")
         Assert.Empty(avisos)
         Using xl As New ClosedXML.Excel.XLWorkbook(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f)))
             Assert.Equal({"9748E01", "9744E01"}, xl.Worksheets.Select(Function(h) h.Name).ToArray())
@@ -445,6 +450,7 @@ Public Class CostosTests
     <Fact>
     Public Sub HojaDeIndirectosArmaUnGrupoPorCentro()
         AbreEmpresaDemo()
+            Assert.Equal({4.25, 10.4}, {hoja.Cell(mp(0), 5).GetDouble(), hoja.Cell(mp(1), 5).GetDouble()})
         SiembraEstructura()
         Using nuevo As New FrmCos01
             Assert.Equal("1=0", nuevo.trataCad())

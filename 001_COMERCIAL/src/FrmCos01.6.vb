@@ -21,7 +21,7 @@ Partial Public Class FrmCos01
                 Hoja.Name = sNomHoja
             End If
             Formato = vbNullString
-            j = 13
+            j = 1
             renExcel = 5
             Hoja.Cells(1, 1) = "Costos Estimado por producto"
             ' These fields are built up by concatenation and read after helper calls. Clearing
@@ -52,29 +52,29 @@ Partial Public Class FrmCos01
                 .Interior.Color = RGB(43, 131, 186)
             End With
             encabezado(DgvComponentes, j, Hoja, lblComponentes.Text, 0)
-            NumInicio = 4
-            renExcel = 3
-            ' The last two grid rows are not copied.
-            For i = 0 To DgvComponentes.RowCount - 3
-                j = 2
-                For c As Integer = 0 To DgvComponentes.ColumnCount - 3
+            renExcel += 1
+            NumInicio = renExcel
+            For i = 0 To DgvComponentes.RowCount - 1
+                j = 1
+                For c As Integer = 0 To DgvComponentes.ColumnCount - 1
+                    If Not DgvComponentes.Columns(c).Visible Then Continue For
                     Hoja.Range(Hoja.Cells(renExcel, j), Hoja.Cells(renExcel, j)).BorderAround(, 3, 5)
                     ' This formats the whole column, not just the cell.
                     Hoja.Range(Hoja.Cells(renExcel, j), Hoja.Cells(renExcel, j)).EntireColumn.NumberFormat = Formato
-                    Hoja.Cells(renExcel, j) = DgvComponentes.Item(c + 2, i).Value
+                    Hoja.Cells(renExcel, j) = DgvComponentes.Item(c, i).Value
                     j = j + 1
                 Next
                 renExcel += 1
             Next
-            Hoja.Cells(renExcel, 7) = String.Concat("=SUM(C", NumInicio, ":C", renExcel - 2, ")")
+            Hoja.Cells(renExcel, 3) = String.Concat("=SUM(C", NumInicio, ":C", renExcel - 1, ")")
             pintaCell(renExcel, 7, Hoja, 31, 3, 51200)
             Hoja.Cells(renExcel, "E") = String.Concat("=SUM(E", NumInicio, ":E", renExcel - 1, ")")
             pintaCell(renExcel, 5, Hoja, 31, 3, 51200)
-            Hoja.Cells(renExcel, "F") = String.Concat("=SUM(F", NumInicio, ":F", renExcel - 2, ")")
+            Hoja.Cells(renExcel, "F") = String.Concat("=SUM(F", NumInicio, ":F", renExcel - 1, ")")
             pintaCell(renExcel, 8, Hoja, 31, 3, 51200)
-            Hoja.Cells(renExcel, "G") = String.Concat("=SUM(G", NumInicio, ":G", renExcel - 3, ")")
+            Hoja.Cells(renExcel, "G") = String.Concat("=SUM(G", NumInicio, ":G", renExcel - 1, ")")
             pintaCell(renExcel, 9, Hoja, 31, 3, 51200)
-            Hoja.Cells(renExcel, "H") = String.Concat("=SUM(H", NumInicio, ":H", renExcel - 2, ")")
+            Hoja.Cells(renExcel, "H") = String.Concat("=SUM(H", NumInicio, ":H", renExcel - 1, ")")
             pintaCell(renExcel, 10, Hoja, 31, 3, 51200)
             Hoja.Cells(renExcel, "J") = String.Concat("=SUM(J", NumInicio, ":J", renExcel - 1, ")")
             pintaCell(renExcel, 11, Hoja, 31, 3, 51200)

@@ -360,14 +360,18 @@ Public Class CostosTests
         BorraEstructura()
     End Sub
 
-    ' Trabajo (Simulador, Exportar): tras Calcular 100, Exportar escribe el libro con el producto, cada
-    ' bloque con sus encabezados sobre sus renglones (el empaque ya no en AD), cada materia con su
-    ' importe (factor por costo) y el bloque del centro con sus horas y su importe (1 hora a 45); el
-    ' costo directo da 620 y el de producción los 665 de la pantalla.
+    ' Trabajo (Simulador, Exportar): tras Calcular 100, Exportar escribe el libro con el producto; bajo el
+    ' encabezado, los componentes (el producto y dos insertos) en sus tres renglones y el total de su peso
+    ' (10 + 2.5 + 1.25); cada bloque con sus encabezados sobre sus renglones (el empaque ya no en AD),
+    ' cada materia con su importe (factor por costo) y el bloque del centro con sus horas y su importe
+    ' (1 hora a 45); el costo directo da 620 y el de producción los 665 de la pantalla.
     <Fact>
     Public Sub SimuladorExportaUnLibro()
         AbreEmpresaDemo()
         SiembraEstructura()
+        SiembraProducto(9748, "SE9748", "INSERTO 9748")
+        SiembraProducto(9749, "SE9749", "LINER 9749")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, comp_mt, unidad, cantidad, proceso, n_optimo, lineas, rh, peso_u, peso_c, rango) VALUES ('E9744', 'SE9748', 'SE9748', 9748, 0, 2, '1', 1, 'P9748', 1, 0, 0, 2.5, 1, 0), ('E9744', 'SE9749', 'SE9749', 9749, 0, 2, '1', 1, 'P9748', 1, 0, 0, 1.25, 1, 0), ('0', 'E9748', 'SE9748', 9748, 0, 1, '1', 1, 'P9748', 1, 0, 0, 2.5, 1, 0), ('0', 'E9749', 'SE9749', 9749, 0, 1, '1', 1, 'P9748', 1, 0, 0, 1.25, 1, 0)")
         Dim avisos As New List(Of String)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
@@ -378,19 +382,25 @@ Public Class CostosTests
             frm.tsbExporta.PerformClick()
             Assert.Equal({"Componentes del Producto", "Materia Prima y Servicios"}, {frm.lblComponentes.Text, frm.lblMatPri.Text})
         End Using
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9748, 9749)")
         BorraEstructura()
         Assert.Empty(avisos)
         Dim libro As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f))
         Using xl As New ClosedXML.Excel.XLWorkbook(libro)
             Dim hoja = xl.Worksheet(1)
             Assert.Equal("PT9744 --> PRODUCTO COSTEADO", hoja.Cell("D1").GetString())
-            Assert.Equal("Materia Prima y Servicios", hoja.Cell("A3").GetString())
+            Assert.Equal("Componentes del Producto", hoja.Cell("A3").GetString())
             Dim encabezados = Function(fila As Integer) Enumerable.Range(1, 6).Select(Function(c) hoja.Cell(fila, c).GetString()).ToArray()
-            Assert.Equal({"Código", "Nombre", "Factor", "U. Medida", "Costo", "Importe M.P."}, encabezados(5))
+            Assert.Equal({"Código", "Nombre", "Peso grs.", "% de Merma", "Prod. x Hora", "Unid. de Producción"}, encabezados(5))
+            Assert.Equal({"PT9744", "PRODUCTO COSTEADO", "SE9748", "INSERTO 9748", "SE9749", "LINER 9749"}, {6, 7, 8}.SelectMany(Function(f) encabezados(f).Take(2)).ToArray())
+            Assert.Equal("SUM(C6:C8)", hoja.Cell("C9").FormulaA1)
+            Assert.Equal(13.75, hoja.Cell("C9").GetDouble())
             Dim renglon = Function(texto As String) hoja.CellsUsed().First(Function(c) c.GetString() = texto).Address.RowNumber
+            Assert.Equal("Materia Prima y Servicios", hoja.Cell(renglon("MP9745") - 3, 1).GetString())
+            Assert.Equal({"Código", "Nombre", "Factor", "U. Medida", "Costo", "Importe M.P."}, encabezados(renglon("MP9745") - 1))
             Assert.Equal(210.0, hoja.Cell(renglon("MP9745"), 6).GetDouble())
             Assert.Equal(210.0, hoja.Cell(renglon("MP9747"), 6).GetDouble())
-            Assert.Equal(encabezados(5), encabezados(renglon("EM9746") - 1))
+            Assert.Equal(encabezados(renglon("MP9745") - 1), encabezados(renglon("EM9746") - 1))
             Dim luz As Integer = renglon("LZ9744 <<LUZ 9744>>")
             Assert.Equal({"Horas Totales", "Importe Consumo"}, {hoja.Cell(luz - 1, 4).GetString(), hoja.Cell(luz - 1, 5).GetString()})
             Assert.Equal({1.0, 45.0}, {hoja.Cell(luz, 4).GetDouble(), hoja.Cell(luz, 5).GetDouble()})
@@ -420,6 +430,10 @@ Public Class CostosTests
             "(9744, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 60.5, 'P9744', 45.75, 45.75, 0, 0, '', '2030/01/02', '2030/01/04', 0, 0, '9744'), (9748, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 30.25, 'P9744', 20.5, 20.5, 0, 0, '', '2030/01/03', '2030/01/05', 0, 0, '9744')")
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CCANCELADO, CUNIDADESPENDIENTES) VALUES (9744, 2, 9744, 0, 60.5), (9748, 2, 9748, 0, 30.25)")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CTEXTOEXTRA1) VALUES (9744, 9744, 32, 9744, 45.75, '9744E01->OP'), (9745, 9744, 32, 9748, 1, '9744E01->OP'), (9746, 9744, 32, 9749, 1, '9744E01->OP'), (9747, 9744, 32, 9744, 20.5, '9748E01->OP'), (9748, 9744, 32, 9748, 1, '9748E01->OP'), (9749, 9744, 32, 9749, 1, '9748E01->OP')")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, seccion, unidad, sufijo, cantidad, proceso, salida_act, cancel_vir, bcierrecos) VALUES " &
+            "(9744, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 30.25, 'P9744', 22.875, 0, 0), (9744, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 12.1, 'P9744', 9.15, 0, 0), " &
+            "(9748, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 15.125, 'P9744', 10.25, 0, 0), (9748, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 6.05, 'P9744', 4.1, 0, 0)")
+        Sql("INSERT INTO admCostosHistoricos (CIDCOSTOH, CIDPRODUCTO, CIDALMACEN, CFECHACOSTOH, CULTIMOCOSTOH) VALUES (9745, 9745, 0, '2020-01-02', 4.25), (9747, 9747, 0, '2020-01-02', 10.4)")
         Dim avisos As New List(Of String)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         EnLaOpcion(Of FrmCos01)("M60001", avisos, Sub(frm)
@@ -430,16 +444,13 @@ Public Class CostosTests
             frm.TsbCalcular.PerformClick()
         End Sub)
         borra()
-        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, seccion, unidad, sufijo, cantidad, proceso, salida_act, cancel_vir, bcierrecos) VALUES " &
-            "(9744, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 30.25, 'P9744', 22.875, 0, 0), (9744, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 12.1, 'P9744', 9.15, 0, 0), " &
-            "(9748, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 15.125, 'P9744', 10.25, 0, 0), (9748, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 6.05, 'P9744', 4.1, 0, 0)")
-        Sql("INSERT INTO admCostosHistoricos (CIDCOSTOH, CIDPRODUCTO, CIDALMACEN, CFECHACOSTOH, CULTIMOCOSTOH) VALUES (9745, 9745, 0, '2020-01-02', 4.25), (9747, 9747, 0, '2020-01-02', 10.4)")
         Assert.Empty(avisos)
         Using xl As New ClosedXML.Excel.XLWorkbook(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f)))
             Assert.Equal({"9748E01", "9744E01"}, xl.Worksheets.Select(Function(h) h.Name).ToArray())
             Dim hoja = xl.Worksheet("9748E01")
             Dim mp = {"MP9745", "MP9747"}.Select(Function(t) hoja.CellsUsed().First(Function(c) Not c.HasFormula AndAlso c.GetString() = t).Address.RowNumber).ToArray()
             Assert.Equal({"15.88", "0.00"}, {hoja.Cell(mp(0), 3).GetString(), hoja.Cell(mp(0), 3).Style.NumberFormat.Format})
+            Assert.Equal({4.25, 10.4}, {hoja.Cell(mp(0), 5).GetDouble(), hoja.Cell(mp(1), 5).GetDouble()})
             Assert.Equal("SUM(C" & mp.Min() & ":C" & mp.Max() & ")", hoja.Cell(mp.Max() + 1, 3).FormulaA1)
         End Using
     End Sub
@@ -450,7 +461,6 @@ Public Class CostosTests
     <Fact>
     Public Sub HojaDeIndirectosArmaUnGrupoPorCentro()
         AbreEmpresaDemo()
-            Assert.Equal({4.25, 10.4}, {hoja.Cell(mp(0), 5).GetDouble(), hoja.Cell(mp(1), 5).GetDouble()})
         SiembraEstructura()
         Using nuevo As New FrmCos01
             Assert.Equal("1=0", nuevo.trataCad())

@@ -78,7 +78,7 @@ Partial Public Class FrmVts01
 
             End If
 
-            If listaPrecio() = 1 Then
+            If listaPrecio() <> 0 Then
                 Exit Sub
             End If
             If CBool(IClsDevuelveDts.DevuelveValor("Validar", "tblconfiguraciontk", "WHERE ident = 12 ", "S")) = True Then

@@ -566,6 +566,7 @@ Public Class VentasLiberacionTests
     ' partidas sin fechas del cliente, guarda la fecha de cada partida, avisa con el código, la descripción y
     ' la cantidad de las dos, envía por correo el pase a explosión de materiales, deja cada partida en el
     ' estado 1 (tipodoc 'P', su partida, en seguimiento y en la bitácora) y quita la marca de crédito.
+    ' Antes, con el precio de la partida distinto al de la lista del cliente (90 % de 150.5), avisa y se detiene.
     <Fact>
     Public Sub LiberacionMandaAProducirElPedido()
         AbreEmpresaDemo()
@@ -579,9 +580,14 @@ Public Class VentasLiberacionTests
         Try
             EnCulturaMx(Sub()
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    Sql("INSERT INTO LISTA_v2 (CIDCLIEN01, CIDPRODU01, descuento, CARTA_A) VALUES (1, 1, 90, 1)")
                     LiberaConContrasena(frm, 9392, "tstLibera_Click", buzon)
+                    Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)
+                    Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=1 AND CIDPRODU01=1")
+                    LiberaConAdmin(frm, "tstLibera_Click")
                 End Sub)
             End Sub)
+            Assert.Single(avisos, Function(a) a.StartsWith("El precio del producto: PRODUCTO TERMINADO UNO del pedido es diferente"))
             Dim aviso As String = Assert.Single(avisos, Function(a) a.StartsWith("El pedido: 9392 se envio al area"))
             Assert.Equal(2, aviso.Split({"PT001"}, StringSplitOptions.None).Length - 1)
             Assert.Contains("2.50", aviso)
@@ -596,6 +602,7 @@ Public Class VentasLiberacionTests
         Finally
             Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=@p0 WHERE CIDCLIENTEPROVEEDOR=1", limite)
             If concepto Then Sql("DELETE FROM tblconceptostk WHERE ident=1 AND ctipodoc=10")
+            Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=1 AND CIDPRODU01=1")
             BorraPedidoDeDosPartidas(9392, 4)
         End Try
     End Sub

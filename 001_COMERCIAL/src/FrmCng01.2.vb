@@ -37,11 +37,11 @@ Partial Public Class FrmCng01
         valor = ICLSDevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=110 and ident=24", "I")
         ' Mod by zero throws DivideByZeroException, so the stored value must not be 0. The bit
         ' valor is set in autoproces when autoproces Mod (valor * 2) is at least valor, as the
-        ' grid reads it: autoproces = 5 and valor = 2 give Dif = 1, and the option is enabled.
+        ' grid reads it: autoproces = 6 and valor = 2 give Dif = 2, and the option is enabled.
         modn = valor * 2
         Dif = autoproces Mod modn
 
-        If Dif < valor Then
+        If Dif >= valor Then
             FrmPrincipal.M41003.Enabled = True
         Else
             FrmPrincipal.M41003.Enabled = False

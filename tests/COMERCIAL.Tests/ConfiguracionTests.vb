@@ -73,7 +73,7 @@ Public Class ConfiguracionTests
     ' que quita no se tocan); los procesos marcados a un usuario se guardan como la suma de
     ' sus valores (autoproces) y se ven marcados al volver a elegirlo tras la recarga; cada proceso queda
     ' controlado (validar) mientras algún usuario lo tenga, y un segundo Guardar no lo cambia. Al cerrar,
-    ' con Control de Procesos de valor 2, que la suma del usuario (5120) no lleva, su opción M41003 queda habilitada.
+    ' con Control de Procesos de valor 2, que la suma del usuario (5122) lleva, su opción M41003 queda habilitada.
     <Fact>
     Public Sub AutorizarProcesosEnFrmCng01GuardaLaSumaYSeVenAlVolverAlUsuario()
         AbreEmpresaDemo()
@@ -102,6 +102,7 @@ Public Class ConfiguracionTests
                     usuario(9611)
                     proceso(91).Cells("autoproces").Value = True
                     proceso(93).Cells("autoproces").Value = True
+                    proceso(24).Cells("autoproces").Value = True
                     frm.dgvAutorProcesos.CurrentCell = proceso(92).Cells("descrip")
                     Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
                     cargado()
@@ -116,7 +117,7 @@ Public Class ConfiguracionTests
                 End Sub)
             Assert.True(Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.M41003.Enabled)
             OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-            Assert.Equal(1024 + 4096, CInt(Sql("SELECT autoproces FROM tbl00001tk WHERE iduser = 9611").Rows(0)(0)))
+            Assert.Equal(1024 + 4096 + 2, CInt(Sql("SELECT autoproces FROM tbl00001tk WHERE iduser = 9611").Rows(0)(0)))
             ' Valores Boolean: con texto ("True") la casilla se pinta sin marca.
             Assert.Equal(New Object() {True, False, True}, marcas.ToArray())
             Assert.Equal({"91:1,92:0,93:1", "91:1,92:0,93:1"}, validarTrasGuardar.ToArray())

@@ -126,9 +126,10 @@ Public Class FrmPrincipal
     End Sub
 
     Private Sub FrmPrincipal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Sin sesión el programa termina; el cierre se difiere porque Mono no deja cerrar la forma dentro de Load.
+        ' Sin sesión el programa termina; el cierre se difiere porque Mono no deja cerrar la forma dentro de Load,
+        ' ni deshabilitada (así la deja FrmGen18, que se desecha en su propio clic).
         ' Una licencia rechazada pide Application.Exit, que en Mono ya desechó la forma: el programa termina sin mostrarla.
-        If Not IniciaSesion() AndAlso Not IsDisposed Then BeginInvoke(New MethodInvoker(AddressOf Close))
+        If Not IniciaSesion() AndAlso Not IsDisposed Then Enabled = True : BeginInvoke(New MethodInvoker(AddressOf Close))
         If IsDisposed Then WindowState = FormWindowState.Normal
     End Sub
 

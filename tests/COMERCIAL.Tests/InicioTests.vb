@@ -102,22 +102,38 @@ Public Class InicioTests
     End Sub
 
     ' Primer inicio, Seleccionar sistema de gestión (FrmGen18): Aceptar sin elegir no escribe nada (el siguiente
-    ' inicio la vuelve a mostrar); elegir LORLEREL i COMERCIAL y Aceptar la guarda aunque la llave ya exista.
+    ' inicio la vuelve a mostrar) y el programa termina (la ventana principal se cierra); elegir LORLEREL i
+    ' COMERCIAL y Aceptar la guarda aunque la llave ya exista.
     <Fact>
     Public Sub SistemaDeGestionSeGuardaSoloSiSeElige()
         Dim tipos As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot
         Dim tipo As Object = tipos.OpenSubKey(".xlns\xl360sys")?.GetValue("tipoSys")
         tipos.DeleteSubKeyTree(".xlns\xl360sys", False)
+        Dim avisoDeErrores As FieldInfo = GetType(Application).GetField("ThreadException", BindingFlags.Static Or BindingFlags.NonPublic)
+        Dim antes As Object = avisoDeErrores.GetValue(Nothing)
         Try
-            Dim frm As New FrmGen18
-            Llama(frm, "lblBoton_Click", frm, EventArgs.Empty)
+            OdbConnection.sTipoSistema = Nothing   ' como al arrancar
+            Dim inicio As New FrmPrincipal
+            Using acepta As New Timer With {.Interval = 300}
+                AddHandler acepta.Tick, Sub()
+                                            Dim dialogo As FrmGen18 = Application.OpenForms.OfType(Of FrmGen18)().FirstOrDefault(Function(f) f.Visible)
+                                            If dialogo Is Nothing Then Exit Sub
+                                            acepta.Stop()
+                                            Llama(dialogo, "lblBoton_Click", dialogo, EventArgs.Empty)
+                                        End Sub
+                acepta.Start()
+                inicio.Show()
+                Pausa(0.5)
+            End Using
+            Assert.True(inicio.IsDisposed)
             Assert.Null(tipos.OpenSubKey(".xlns\xl360sys"))
             tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", "AdminPAQ")
-            frm = New FrmGen18
+            Dim frm As New FrmGen18
             Llama(frm, "lblComer_Click", frm, EventArgs.Empty)
             Llama(frm, "lblBoton_Click", frm, EventArgs.Empty)
             Assert.Equal("LORLEREL I COMERCIAL", tipos.OpenSubKey(".xlns\xl360sys").GetValue("tipoSys"))
         Finally
+            avisoDeErrores.SetValue(Nothing, antes)
             tipos.DeleteSubKeyTree(".xlns\xl360sys", False)
             If tipo IsNot Nothing Then tipos.CreateSubKey(".xlns\xl360sys").SetValue("tipoSys", tipo)
             OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"

@@ -443,6 +443,8 @@ Public Class VentasTests
                                          End Sub
                             For Each parte In {New With {.cant = "3", .dias = 5}, New With {.cant = "7", .dias = 12}}
                                 CType(Campo(frm, "dtpDFechaEP"), DateTimePicker).Value = Today.AddDays(parte.dias)
+                                ' la cantidad por surtir llega con la recarga de las entregas (BackgroundWorker3)
+                                Espera(Function() CType(Campo(frm, "txtDCantSur"), TextBox).Text <> "")
                                 CType(Campo(frm, "txtDCantPar"), TextBox).Text = parte.cant
                                 Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
                                 guarda()

@@ -10,28 +10,28 @@ Partial Public Class FrmCmp01
     Private Sub calculo(ByVal r1 As Integer)
         Dim sPrecioDisctr As String
         sPrecioDisctr = DgvCompras.Item("Cprecio", r1).Value
-        DgvCompras.Item(Cneto.Index, r1).Value = FormatNumber(DgvCompras.Item("Ccantidad", r1).Value * DgvCompras.Item("Cprecio", r1).Value, OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
+        DgvCompras.Item(Cneto.Index, r1).Value = FormatNumber(DgvCompras.Item("Ccantidad", r1).Value * DgvCompras.Item("Cprecio", r1).Value, OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
         Dim descuento As Double
         ' Drops the last character of the discount cell, which is the "%" that the Cdescuento1
         ' branch of CellEndEdit appends. The cell must keep that suffix for this to give the bare
         ' number.
         descuento = Mid(DgvCompras.Item(Cdescuento1.Index, r1).Value, 1, Len(DgvCompras.Item(Cdescuento1.Index, r1).Value) - 1)
-        DgvCompras.Item(Cdescuento2.Index, r1).Value = FormatNumber((descuento / 100) * CDbl(DgvCompras.Item("Cneto", r1).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
-        DgvCompras.Item(CIva.Index, r1).Value = FormatNumber(((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) * (iva / 100)), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
-        DgvCompras.Item(Ctotal.Index, r1).Value = FormatNumber((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) + CDbl(DgvCompras.Item("CIva", r1).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
+        DgvCompras.Item(Cdescuento2.Index, r1).Value = FormatNumber((descuento / 100) * CDbl(DgvCompras.Item("Cneto", r1).Value), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
+        DgvCompras.Item(CIva.Index, r1).Value = FormatNumber(((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) * (iva / 100)), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
+        DgvCompras.Item(Ctotal.Index, r1).Value = FormatNumber((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) + CDbl(DgvCompras.Item("CIva", r1).Value), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
         ' The footer totals start from zero so each call reflects every row, not just the edited
         ' one.
-        txtSub.Text = FormatNumber(0, OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
-        txtIva.Text = FormatNumber(0, OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
-        txtDesc.Text = FormatNumber(0, OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
+        txtSub.Text = FormatNumber(0, OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
+        txtIva.Text = FormatNumber(0, OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
+        txtDesc.Text = FormatNumber(0, OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
         For recorrer As Integer = 0 To DgvCompras.RowCount - 1
-            txtSub.Text = FormatNumber(CDbl(txtSub.Text) + CDbl(DgvCompras.Item(Cneto.Index, recorrer).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
-            txtIva.Text = FormatNumber(CDbl(txtIva.Text) + CDbl(DgvCompras.Item(CIva.Index, recorrer).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
-            txtDesc.Text = FormatNumber(CDbl(txtDesc.Text) + CDbl(DgvCompras.Item(Cdescuento2.Index, recorrer).Value), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
+            txtSub.Text = FormatNumber(CDbl(txtSub.Text) + CDbl(DgvCompras.Item(Cneto.Index, recorrer).Value), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
+            txtIva.Text = FormatNumber(CDbl(txtIva.Text) + CDbl(DgvCompras.Item(CIva.Index, recorrer).Value), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
+            txtDesc.Text = FormatNumber(CDbl(txtDesc.Text) + CDbl(DgvCompras.Item(Cdescuento2.Index, recorrer).Value), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
         Next
         ' The text boxes are converted to numbers for the arithmetic: subtotal minus discount plus
         ' tax.
-        txtTotal.Text = FormatNumber((txtSub.Text) - (txtDesc.Text) + txtIva.Text, OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
+        txtTotal.Text = FormatNumber((txtSub.Text) - (txtDesc.Text) + txtIva.Text, OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
     End Sub
 
     Private Sub DgvCompras_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvCompras.CellEndEdit
@@ -134,7 +134,7 @@ Partial Public Class FrmCmp01
                         txtSub.Text = FormatNumber(CDbl(txtSub.Text) + CDbl(.Item(Cneto.Index, recorrer).Value), decPrecio, vbFalse, vbFalse, vbFalse)
                         txtIva.Text = FormatNumber(CDbl(txtIva.Text) + CDbl(.Item(CIva.Index, recorrer).Value), decPrecio, vbFalse, vbFalse, vbFalse)
                     Next
-                    txtTotal.Text = FormatNumber((CDbl(txtSub.Text) + CDbl(txtIva.Text)), OdbConnection.iDecimalesUnidades, vbFalse, vbFalse, vbFalse)
+                    txtTotal.Text = FormatNumber((CDbl(txtSub.Text) + CDbl(txtIva.Text)), decPrecio, vbFalse, vbFalse, vbFalse)
                 End With
 
             ElseIf columna = Cdescuento1.Index Then

@@ -54,12 +54,12 @@ Partial Public Class FrmCmp01
                 picRef.Visible = False
             End If
 
-            txtSub.Text = FormatNumber(dtPedido(0)("Cneto").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
+            txtSub.Text = FormatNumber(dtPedido(0)("Cneto").ToString.Trim, decPrecio, False, False, False)
             ' Unlike its neighbours, this shows a leading zero, parentheses for negatives and
             ' digit grouping, e.g. -1234.5 with 2 decimals gives "(1,234.50)".
-            txtIva.Text = FormatNumber(dtPedido(0)("Cimpuesto1").ToString.Trim, OdbConnection.iDecimalesUnidades, True, True, True)
-            txtTotal.Text = FormatNumber(dtPedido(0)("Ctotal").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
-            txtDesc.Text = FormatNumber(dtPedido(0)("Cdescuen01").ToString.Trim, OdbConnection.iDecimalesUnidades, False, False, False)
+            txtIva.Text = FormatNumber(dtPedido(0)("Cimpuesto1").ToString.Trim, decPrecio, True, True, True)
+            txtTotal.Text = FormatNumber(dtPedido(0)("Ctotal").ToString.Trim, decPrecio, False, False, False)
+            txtDesc.Text = FormatNumber(dtPedido(0)("Cdescuen01").ToString.Trim, decPrecio, False, False, False)
 
             lblEstado.Visible = False
             If dtPedido(0)("CIMPRESO").ToString.Trim = "1" Then
@@ -101,9 +101,9 @@ Partial Public Class FrmCmp01
                     DgvCompras(Calmacen.Index, j).Value = dtPedido(j)("Ccodigoa01").ToString.Trim
                     DgvCompras(Cunidad.Index, j).Value = dtPedido(j)("CNOMBREU01").ToString.Trim
 
-                    DgvCompras(Cneto.Index, j).Value = FormatNumber(dtPedido(j)("Cneto1").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.UseDefault)
-                    DgvCompras(CIva.Index, j).Value = FormatNumber(dtPedido(j)("Cimpuesto11").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.True, TriState.True, TriState.True)
-                    DgvCompras(Ctotal.Index, j).Value = FormatNumber(dtPedido(j)("Ctotal1").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.True)
+                    DgvCompras(Cneto.Index, j).Value = FormatNumber(dtPedido(j)("Cneto1").ToString.Trim, decPrecio, TriState.UseDefault, TriState.False, TriState.UseDefault)
+                    DgvCompras(CIva.Index, j).Value = FormatNumber(dtPedido(j)("Cimpuesto11").ToString.Trim, decPrecio, TriState.True, TriState.True, TriState.True)
+                    DgvCompras(Ctotal.Index, j).Value = FormatNumber(dtPedido(j)("Ctotal1").ToString.Trim, decPrecio, TriState.UseDefault, TriState.False, TriState.True)
 
 
                     sid = dtPedido(j)("Ciddocum01").ToString.Trim
@@ -112,7 +112,7 @@ Partial Public Class FrmCmp01
                     ' partway through the grid.
                     DgvCompras(Cfechaext.Index, j).Value = FormatDateTime(CDate(dtPedido(j)("Cfechaex01").ToString.Trim), DateFormat.ShortDate)
                     DgvCompras(Cobserv.Index, j).Value = dtPedido(j)("Cobserva011").ToString.Trim
-                    DgvCompras(Cdescuento2.Index, j).Value = FormatNumber(dtPedido(j)("Cdescuen011").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                    DgvCompras(Cdescuento2.Index, j).Value = FormatNumber(dtPedido(j)("Cdescuen011").ToString.Trim, decPrecio, TriState.True, TriState.UseDefault, TriState.UseDefault)
                     ' The "%" suffix makes this cell text, so reading it back as a number needs
                     ' the sign removed.
                     DgvCompras(Cdescuento1.Index, j).Value = FormatNumber(dtPedido(j)("Cporcent06").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.False, TriState.UseDefault, TriState.UseDefault) & "%"

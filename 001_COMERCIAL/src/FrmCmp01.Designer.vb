@@ -1125,7 +1125,7 @@ Partial Class FrmCmp01
         '
         Me.txtTotal.BackColor = System.Drawing.SystemColors.Control
         Me.txtTotal.Enabled = False
-        Me.txtTotal.Location = New System.Drawing.Point(1075, 62)
+        Me.txtTotal.Location = New System.Drawing.Point(131, 35)
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(127, 18)
         Me.txtTotal.TabIndex = 80
@@ -1153,7 +1153,7 @@ Partial Class FrmCmp01
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(6, 3)
+        Me.Label17.Location = New System.Drawing.Point(6, 33)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(125, 21)
         Me.Label17.TabIndex = 19

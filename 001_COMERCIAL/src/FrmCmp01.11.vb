@@ -36,7 +36,8 @@ Partial Public Class FrmCmp01
 
 
             ElseIf e.KeyValue = Keys.Tab Then
-
+                ' Under Mono, Tab from the last cell leaves the grid with no current cell.
+                If DgvCompras.CurrentCell Is Nothing Then Exit Sub
 
                 columna = DgvCompras.CurrentCell.ColumnIndex
                 ubicarCelda(DgvCompras.CurrentCell.ColumnIndex, DgvCompras.CurrentRow.Index)

@@ -235,8 +235,10 @@ Public Class ComprasEmbarquesTests
     ' Órden de compra desde el menú, con unidades a 1 decimal: Nuevo, el proveedor y dos partidas
     ' (producto de la búsqueda, cantidad con decimales; el precio escrito, o el de lista del proveedor,
     ' 45.19, con sus 2 decimales) dan el total de productos; el Iva tecleado suma las dos partidas en el
-    ' subtotal; Guardar la deja en el sistema administrativo con el folio que mostraba y la vuelve a
-    ' mostrar, un segundo Guardar la rechaza, y el folio tecleado la abre de nuevo con sus precios.
+    ' subtotal; importes y total van en los decimales del precio, el total a la vista junto a su
+    ' etiqueta; Tab sin celda actual (Mono, desde la última celda) no avisa nada; Guardar la deja en
+    ' el sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar la
+    ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
@@ -263,7 +265,7 @@ Public Class ComprasEmbarquesTests
                     CType(Campo(frm, "TxtCodigo"), TextBox).Text = "PRV9341"
                     Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
                     Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
-                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "10.5", .Precio = "12"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = ""}}
+                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "10.5", .Precio = "12.3"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = ""}}
                         If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
                         Dim fila As Integer = compras.RowCount - 1
                         compras.CurrentCell = compras.Item(0, fila)
@@ -275,9 +277,15 @@ Public Class ComprasEmbarquesTests
                     Next
                     Assert.Equal("45.19", compras.Item("Cprecio", 1).Value)
                     escribe("CIva", 1, "16")
+                    compras.CurrentCell = Nothing
+                    Llama(frm, "DgvCompras_KeyUp", compras, New KeyEventArgs(Keys.Tab))
                     Assert.Empty(avisos)
-                    Assert.Equal(126.0, CDbl(compras.Item("Cneto", 0).Value))
-                    Assert.Equal(306.76, CDbl(CType(Campo(frm, "txtSub"), TextBox).Text))
+                    Assert.Equal(129.15, CDbl(compras.Item("Cneto", 0).Value))
+                    Assert.Equal(309.91, CDbl(CType(Campo(frm, "txtSub"), TextBox).Text))
+                    Dim total As TextBox = CType(Campo(frm, "txtTotal"), TextBox), etiqueta As Label = CType(Campo(frm, "Label17"), Label)
+                    Assert.Equal(325.91, CDbl(total.Text))
+                    Assert.DoesNotContain(total.Parent.Controls.Cast(Of Control).TakeWhile(Function(o) o IsNot total), Function(o) o.Visible AndAlso o.Bounds.IntersectsWith(total.Bounds))
+                    Assert.True(etiqueta.Top < total.Bottom AndAlso total.Top < etiqueta.Bottom AndAlso Not etiqueta.Bounds.IntersectsWith(CType(Campo(frm, "Label19"), Label).Bounds))
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Espera(Function() Not lector.IsBusy)
@@ -295,12 +303,15 @@ Public Class ComprasEmbarquesTests
                     Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text)
                     Assert.Equal({"MP001", "MP002"}, compras.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Ccodigo").Value)).Where(Function(c) c <> "").OrderBy(Function(c) c).ToArray())
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
+                    Assert.Equal(325.91, CDbl(total.Text))
                     Assert.Equal("45.19", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP002").Cells("Cprecio").Value)
                 End Sub)
             Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
             Assert.Equal(2, mov.Rows.Count)
             Assert.Equal({10.5, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
-            Assert.Equal({12.0, 45.19}, {CDbl(mov.Rows(0)("CPRECIO")), CDbl(mov.Rows(1)("CPRECIO"))})
+            Assert.Equal({12.3, 45.19}, {CDbl(mov.Rows(0)("CPRECIO")), CDbl(mov.Rows(1)("CPRECIO"))})
+            Dim doc As DataRow = Sql("SELECT CIMPUESTO1, CTOTAL FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=9341 AND CFOLIO=@p0", CDbl(folio)).Rows(0)
+            Assert.Equal({16.0, 325.91}, {CDbl(doc("CIMPUESTO1")), CDbl(doc("CTOTAL"))})
         Finally
             OdbConnection.iDecimalesUnidades = decimales
             BorraOrdenManual()

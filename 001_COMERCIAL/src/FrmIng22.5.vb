@@ -62,7 +62,7 @@ Partial Public Class FrmIng22
             ' next code is 10000001 unless the configured value is higher.
             MaxCode = IIf(CP = "NULL", 10000000, CP)
         Else
-            MaxCode = iClsDevuelveDts.DevuelveValor("isnull(max(Cod_barra), 0)", "tblCupones", "", "S")
+            MaxCode = iClsDevuelveDts.DevuelveValor("isnull(max(cast(Cod_barra as int)), 0)", "tblCupones", "", "S")
         End If
 
         ' Use the configured starting code while it is above every stored barcode; otherwise

@@ -171,8 +171,8 @@ Partial Class FrmIng22
         Me.grbEncabezado.Controls.Add(Me.lblIdTipoCupon)
         Me.grbEncabezado.Controls.Add(Me.cbTipoCupon)
         Me.grbEncabezado.Controls.Add(Me.Label7)
-        Me.grbEncabezado.Controls.Add(Me.Panel2)
         Me.grbEncabezado.Controls.Add(Me.txtTotalBultos)
+        Me.grbEncabezado.Controls.Add(Me.Panel2)
         Me.grbEncabezado.Controls.Add(Me.Label2)
         Me.grbEncabezado.Controls.Add(Me.TxtIdProd)
         Me.grbEncabezado.Controls.Add(Me.TxtIdDocto)
@@ -182,12 +182,12 @@ Partial Class FrmIng22
         Me.grbEncabezado.Controls.Add(Me.TxtTotalProducir)
         Me.grbEncabezado.Controls.Add(Me.Panel3)
         Me.grbEncabezado.Controls.Add(Me.Label6)
-        Me.grbEncabezado.Controls.Add(Me.Panel1)
         Me.grbEncabezado.Controls.Add(Me.TxtCodigoProducto)
+        Me.grbEncabezado.Controls.Add(Me.Panel1)
         Me.grbEncabezado.Controls.Add(Me.Label1)
         Me.grbEncabezado.Controls.Add(Me.btnFolio)
-        Me.grbEncabezado.Controls.Add(Me.Panel11)
         Me.grbEncabezado.Controls.Add(Me.TxtNombreProducto)
+        Me.grbEncabezado.Controls.Add(Me.Panel11)
         Me.grbEncabezado.Controls.Add(Me.TxtFolio)
         Me.grbEncabezado.Controls.Add(Me.Panel10)
         Me.grbEncabezado.Controls.Add(Me.Label5)
@@ -636,9 +636,9 @@ Partial Class FrmIng22
         'Panel2
         '
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Location = New System.Drawing.Point(616, 80)
+        Me.Panel2.Location = New System.Drawing.Point(610, 52)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(182, 62)
+        Me.Panel2.Size = New System.Drawing.Size(100, 21)
         Me.Panel2.TabIndex = 314
         '
         'txtTotalBultos
@@ -646,9 +646,9 @@ Partial Class FrmIng22
         Me.txtTotalBultos.BackColor = System.Drawing.SystemColors.Control
         Me.txtTotalBultos.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtTotalBultos.Enabled = False
-        Me.txtTotalBultos.Location = New System.Drawing.Point(629, 99)
+        Me.txtTotalBultos.Location = New System.Drawing.Point(611, 56)
         Me.txtTotalBultos.Name = "txtTotalBultos"
-        Me.txtTotalBultos.Size = New System.Drawing.Size(155, 13)
+        Me.txtTotalBultos.Size = New System.Drawing.Size(98, 13)
         Me.txtTotalBultos.TabIndex = 20
         '
         'Label2
@@ -656,7 +656,7 @@ Partial Class FrmIng22
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label2.Location = New System.Drawing.Point(615, 83)
+        Me.Label2.Location = New System.Drawing.Point(610, 36)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(63, 13)
         Me.Label2.TabIndex = 42
@@ -738,9 +738,9 @@ Partial Class FrmIng22
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(-837, -30)
+        Me.Panel1.Location = New System.Drawing.Point(206, 8)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(494, 21)
+        Me.Panel1.Size = New System.Drawing.Size(150, 21)
         Me.Panel1.TabIndex = 16
         '
         'TxtCodigoProducto
@@ -748,9 +748,9 @@ Partial Class FrmIng22
         Me.TxtCodigoProducto.BackColor = System.Drawing.SystemColors.Control
         Me.TxtCodigoProducto.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TxtCodigoProducto.Enabled = False
-        Me.TxtCodigoProducto.Location = New System.Drawing.Point(-821, -21)
+        Me.TxtCodigoProducto.Location = New System.Drawing.Point(207, 12)
         Me.TxtCodigoProducto.Name = "TxtCodigoProducto"
-        Me.TxtCodigoProducto.Size = New System.Drawing.Size(471, 13)
+        Me.TxtCodigoProducto.Size = New System.Drawing.Size(148, 13)
         Me.TxtCodigoProducto.TabIndex = 32
         '
         'Label1
@@ -758,7 +758,7 @@ Partial Class FrmIng22
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
         Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label1.Location = New System.Drawing.Point(-825, -38)
+        Me.Label1.Location = New System.Drawing.Point(110, 12)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(91, 13)
         Me.Label1.TabIndex = 23
@@ -782,9 +782,9 @@ Partial Class FrmIng22
         'Panel11
         '
         Me.Panel11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel11.Location = New System.Drawing.Point(0, 0)
+        Me.Panel11.Location = New System.Drawing.Point(466, 8)
         Me.Panel11.Name = "Panel11"
-        Me.Panel11.Size = New System.Drawing.Size(982, 31)
+        Me.Panel11.Size = New System.Drawing.Size(510, 21)
         Me.Panel11.TabIndex = 14
         '
         'TxtNombreProducto
@@ -792,9 +792,9 @@ Partial Class FrmIng22
         Me.TxtNombreProducto.BackColor = System.Drawing.SystemColors.Control
         Me.TxtNombreProducto.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TxtNombreProducto.Enabled = False
-        Me.TxtNombreProducto.Location = New System.Drawing.Point(616, 18)
+        Me.TxtNombreProducto.Location = New System.Drawing.Point(467, 12)
         Me.TxtNombreProducto.Name = "TxtNombreProducto"
-        Me.TxtNombreProducto.Size = New System.Drawing.Size(360, 13)
+        Me.TxtNombreProducto.Size = New System.Drawing.Size(508, 13)
         Me.TxtNombreProducto.TabIndex = 3
         '
         'Panel10
@@ -820,7 +820,7 @@ Partial Class FrmIng22
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Label5.Location = New System.Drawing.Point(616, -4)
+        Me.Label5.Location = New System.Drawing.Point(370, 12)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(91, 13)
         Me.Label5.TabIndex = 8
@@ -1112,7 +1112,7 @@ Partial Class FrmIng22
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(-998, 163)
+        Me.Label3.Location = New System.Drawing.Point(6, 18)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(75, 13)
         Me.Label3.TabIndex = 6
@@ -1121,14 +1121,14 @@ Partial Class FrmIng22
         'cmbColumnas
         '
         Me.cmbColumnas.FormattingEnabled = True
-        Me.cmbColumnas.Location = New System.Drawing.Point(-159, 155)
+        Me.cmbColumnas.Location = New System.Drawing.Point(575, 13)
         Me.cmbColumnas.Name = "cmbColumnas"
         Me.cmbColumnas.Size = New System.Drawing.Size(136, 21)
         Me.cmbColumnas.TabIndex = 17
         '
         'txtFiltro
         '
-        Me.txtFiltro.Location = New System.Drawing.Point(-657, 159)
+        Me.txtFiltro.Location = New System.Drawing.Point(80, 14)
         Me.txtFiltro.Name = "txtFiltro"
         Me.txtFiltro.Size = New System.Drawing.Size(487, 20)
         Me.txtFiltro.TabIndex = 23

@@ -199,6 +199,8 @@ Public Class DestajoTests
     ' la duración que Imprimir junta es del mismo tipo en los tres tipos de cupón. Improductivo (2) y
     ' extraordinario (3) muestran el panel que su Guardar lee, con su actividad (Improductiva 4,
     ' Extraordinaria 5) en la búsqueda, y se guardan: uno improductivo y uno extraordinario por bulto.
+    ' Total bultos, el código y nombre del producto y Filtrar quedan a la vista dentro de su grupo.
+    ' Con los códigos 9 y 10 en otra orden, los códigos de los tres tipos siguen sin repetir ninguno.
     <Fact>
     Public Sub CuponProductivoEligeLaOrdenYPideLaContrasena()
         AbreEmpresaDemo()
@@ -212,6 +214,7 @@ Public Class DestajoTests
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) " &
             "VALUES (9321, '0', 'MP001', 2, 1, 25, 25, 9321, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
         If Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9321, 1, 'CUPON PRODUCTIVO 9321', 'CP', 110, 51)")
+        Sql("INSERT INTO tblCupones (Id, Id_docto, Cod_barra, Estatus, Tipo_cupon) VALUES (9325, 9322, '9', 0, 1), (9326, 9322, '10', 0, 1)")
         Dim avisos As New List(Of String)
         Try
             EnLaOpcion(Of FrmIng22)("M70004", avisos,
@@ -233,6 +236,9 @@ Public Class DestajoTests
                     CType(Campo(frm, "TxtPzaxBulto"), TextBox).Text = "10"
                     Llama(frm, "TxtPzaxBulto_KeyUp", frm, New KeyEventArgs(Keys.D0))
                     Assert.Equal("3", CType(Campo(frm, "txtTotalBultos"), TextBox).Text)
+                    For Each c As Control In {"txtTotalBultos", "Label2", "TxtCodigoProducto", "Label1", "TxtNombreProducto", "Label5", "txtFiltro", "Label3", "cmbColumnas"}.Select(Function(n) Campo(frm, n))
+                        Assert.True(c.Visible AndAlso c.Parent.ClientRectangle.Contains(c.Bounds) AndAlso Not c.Parent.Controls.Cast(Of Control).TakeWhile(Function(o) o IsNot c).Any(Function(o) o.Visible AndAlso o.Bounds.IntersectsWith(c.Bounds)), c.Name & " tapado o fuera de su grupo")
+                    Next
                     CType(Campo(frm, "txtPwd"), TextBox).Text = "otra"
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal("Proporcione la contraseña correcta", CType(Campo(frm, "LblInfo"), Label).Text.Trim)
@@ -271,6 +277,7 @@ Public Class DestajoTests
                     Next
                     Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                     Assert.Equal({"1 6", "2 1", "3 3"}, Sql("SELECT tipo_cupon, COUNT(*) FROM tblcupones WHERE id_docto = 9321 GROUP BY tipo_cupon ORDER BY tipo_cupon").AsEnumerable().Select(Function(r) CInt(r(0)) & " " & CInt(r(1))).ToArray())
+                    Assert.Equal(0, Sql("SELECT cod_barra FROM tblcupones WHERE id_docto IN (9321, 9322) GROUP BY cod_barra HAVING COUNT(*) > 1").Rows.Count)
                 End Sub)
         Finally
             BorraOrdenDeCupones()
@@ -279,7 +286,7 @@ Public Class DestajoTests
     End Sub
 
     Private Shared Sub BorraOrdenDeCupones()
-        Sql("DELETE FROM tblcupones WHERE id_docto = 9321")
+        Sql("DELETE FROM tblcupones WHERE id_docto IN (9321, 9322)")
         Sql("DELETE FROM tblBitacora_Cupones WHERE id_doc = 9321")
         Sql("DELETE FROM planea_produccion WHERE ident = 9321")
         Sql("DELETE FROM seguimiento WHERE cfolio = 9321")

@@ -484,6 +484,19 @@ Public Class AlmacenTests
         End Sub)
     End Sub
 
+    ' Las órdenes 9470D01 y 9473D01 (la segunda copia de la primera, con la cantidad que da la expresión) en
+    ' una empresa de identificador D. Devuelve el identificador anterior, que la prueba restituye.
+    Private Shared Function SiembraOrdenes9470Y9473D(cantidad9473 As String) As DataTable
+        SiembraOrden9470()
+        Sql("DELETE FROM planea_produccion WHERE orden=9473")
+        Sql("UPDATE planea_produccion SET folio='D01' WHERE orden=9470")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+            "SELECT 9473, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, " & cantidad9473 & ", totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo FROM planea_produccion WHERE orden=9470")
+        Dim anterior As DataTable = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
+        If anterior.Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'D', 'Identificador de empresa', 1000)") Else Sql("UPDATE tblconceptostk SET clave='D' WHERE ident=3 AND ctipodoc=1000")
+        Return anterior
+    End Function
+
     ' Orden 9470 (folio vacío, "9470->OP"): PT001 con 5 por producir y su materia prima MP001 (10).
     Private Shared Function SiembraOrden9470() As Integer
         Sql("DELETE FROM planea_produccion WHERE orden=9470")
@@ -502,13 +515,7 @@ Public Class AlmacenTests
     <Fact>
     Public Sub DistribucionLibreReparteLaCantidadEntreLasOrdenes()
         AbreEmpresaDemo()
-        SiembraOrden9470()
-        Sql("DELETE FROM planea_produccion WHERE orden=9473")
-        Sql("UPDATE planea_produccion SET folio='D01' WHERE orden=9470")
-        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
-            "SELECT 9473, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo FROM planea_produccion WHERE orden=9470")
-        Dim anterior As DataTable = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
-        If anterior.Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'D', 'Identificador de empresa', 1000)") Else Sql("UPDATE tblconceptostk SET clave='D' WHERE ident=3 AND ctipodoc=1000")
+        Dim anterior As DataTable = SiembraOrdenes9470Y9473D("cantidad")
         Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 2, 1, 10)")
         Dim reparto = Function(frm As COMERCIAL.FrmAlm06) frm.dgvDistribucion.Rows.Cast(Of DataGridViewRow).
                           Select(Function(r) r.Cells(0).Value & "|" & CDbl(r.Cells(4).Value) & "|" & r.Cells(5).Value).OrderBy(Function(x) x).ToArray
@@ -630,13 +637,7 @@ Public Class AlmacenTests
     <Fact>
     Public Sub DistribucionDeSalidasPorLotesSacaLosLotesDelHost()
         AbreEmpresaDemo()
-        SiembraOrden9470()
-        Sql("DELETE FROM planea_produccion WHERE orden=9473")
-        Sql("UPDATE planea_produccion SET folio='D01' WHERE orden=9470")
-        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
-            "SELECT 9473, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, CASE WHEN seccion=3 THEN 6 ELSE cantidad END, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo FROM planea_produccion WHERE orden=9470")
-        Dim anterior As DataTable = Sql("SELECT clave FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000")
-        If anterior.Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (3, 'D', 'Identificador de empresa', 1000)") Else Sql("UPDATE tblconceptostk SET clave='D' WHERE ident=3 AND ctipodoc=1000")
+        Dim anterior As DataTable = SiembraOrdenes9470Y9473D("CASE WHEN seccion=3 THEN 6 ELSE cantidad END")
         Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CTIPOEXISTENCIA, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 2, 1, 1, 7)")
         Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=17 WHERE CIDPRODUCTO=2")
         For Each lote In {New Object() {9470, "LT9470A", 5}, New Object() {9471, "LT9470B", 2}}

@@ -390,10 +390,11 @@ Public Class FrmIng05
     End Sub
 
     Private Sub txtCiclo_TextChanged(sender As Object, e As EventArgs) Handles txtCiclo.TextChanged
-        ' Recalculates only in cycle mode. Batch mode recalculates from
-        ' txtPiezasFabricar_TextChanged, and in user mode the rate is typed directly.
+        ' Batch mode recalculates as txtPiezasFabricar_TextChanged does; in user mode the rate
+        ' is typed directly.
         If txtCiclo.Text <> "" And txtCiclo.Text.Trim <> "." And rdoTiempoUser.Checked = False Then
             If rdoTiempoFijo.Checked = True Then
+                txtPiezasFabricar_TextChanged(sender, e)
             Else
                 Call ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 3)
                 If CDec(txtCiclo.Text) > 0 And rdoCiclos.Checked = True Then

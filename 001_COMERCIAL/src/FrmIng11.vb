@@ -63,7 +63,7 @@ Public Class FrmIng11
 
         Try
 
-            If txtValInef.Text = 0 Then
+            If txtValInef.Text <> "" AndAlso txtValInef.Text = 0 Then
                 MsgBox("El porcentaje de eficiencia no debe ser cero")
             Else
 

@@ -154,8 +154,17 @@ Public Class IngenieriaTests
         Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
         Escribe(frm, "txtClave", "PRT")
         Escribe(frm, "txtDescrip", "PROCESO PRUEBA")
-        Escribe(frm, "txtValInef", "85")
+        Escribe(frm, "txtValInef", "")
         Escribe(frm, "txtmerma", "5")
+        ' Sin % de eficiencia: el aviso de la forma, sin error ni alta.
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+        End Using
+        Assert.Equal("Faltan campos obligatorios", CType(Campo(frm, "LblInfo"), Label).Text)
+        Assert.Empty(avisos)
+        Assert.Equal(0, Sql("SELECT clave FROM procesos WHERE clave = @p0", "PRT").Rows.Count)
+        Escribe(frm, "txtValInef", "85")
         Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
         frm.Hide()
         Dim dt As DataTable = Sql("SELECT nombre, v_inef, merma FROM procesos WHERE clave = @p0", "PRT")
@@ -317,10 +326,10 @@ Public Class IngenieriaTests
                 If centro = "MAQ-9601" Then
                     frm.txtCiclo.Text = "120"
                 Else
-                    ' Tiempo batch: 2.5 horas para un lote de 60 piezas.
+                    ' Tiempo batch: un lote de 60 piezas y luego su duración, 2.5 horas.
                     frm.rdoTiempoFijo.Checked = True
-                    frm.txtCiclo.Text = "2.5"
                     frm.txtPiezasFabricar.Text = "60"
+                    frm.txtCiclo.Text = "2.5"
                 End If
                 Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
                 mensajes.Add(frm.lblMensajes.Text)

@@ -149,8 +149,7 @@ Public Class FrmIng04
                 ' selected.
                 IClsManttoTablas.Gmaquinas = ICLSdevuelveDts.DevuelveValor("clave", "maquinas", "WHERE nombre ='" & Replace(Trim(DgvGrupo.Item(4, DgvGrupo.CurrentRow.Index).Value), "'", "''") & "'", "S")
                 IClsManttoTablas.operacion("DELETE FROM grupos WHERE maquina = '" & Replace(IClsManttoTablas.Gmaquinas, "'", "''") & "'")
-                ' The row is removed from the grid directly instead of reloading with llenar.
-                DgvGrupo.Rows.RemoveAt(DgvGrupo.CurrentCell.RowIndex)
+                llenar()
             End If
         End If
         ' Runs whether or not the deletion was confirmed.

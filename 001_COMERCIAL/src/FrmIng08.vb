@@ -154,11 +154,12 @@ Public Class FrmIng08
                 result = MessageBox.Show("¿Desea eliminar el factor de conversión? ", "LORLEREL i® Producción", MessageBoxButtons.YesNo)
                 If result = DialogResult.Yes Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 3)
-                    datCargados = 3
                     ICLSManttoTablas.operacion("" & _
                                                "DELETE FROM UNIDAD_CONVERSION " & _
                                                "WHERE IDENT=" & Trim(dgvConversiones.CurrentRow.Cells("IDENT").Value))
-                    dgvConversiones.Rows.Remove(dgvConversiones.CurrentRow)
+                    CargarDetalles()
+                    EnlazarGridConversiones()
+                    datCargados = 3
                     Dim filtro As String = ""
                     If dgvConversiones.Rows.Count > 0 Then
                         For index = 0 To dgvConversiones.Rows.Count - 1

@@ -212,21 +212,22 @@ Public Class IngenieriaTests
         Assert.Equal(CDec(propiedad), CDec(dt.Rows(0)("propiedad")))
     End Sub
 
-    ' Como el usuario: Ingeniería > Grupos; dos centros marcados con un clic en su casilla (la última
-    ' queda en edición cuando se pulsa Guardar) y Guardar los asigna al turno y proceso elegidos.
+    ' Como el usuario: Ingeniería > Grupos; tres centros marcados con un clic en su casilla (la última
+    ' queda en edición cuando se pulsa Guardar), Guardar los asigna al turno y proceso elegidos y
+    ' Eliminar quita el de en medio de la rejilla.
     <Fact>
     Public Sub GrupoAsignaLosCentrosMarcadosAlTurnoYProceso()
         AbreEmpresaDemo()
-        Dim claves As String() = {"MAQ-G1", "MAQ-G2"}
+        Dim claves As String() = {"MAQ-G1", "MAQ-G2", "MAQ-G3"}
         For Each clave As String In claves
             Sql("DELETE FROM maquinas WHERE clave = @p0", clave)
             Sql("DELETE FROM grupos WHERE maquina = @p0", clave)
-            Sql("INSERT INTO maquinas (clave, nombre, consumo_kw, precio_kw, linea, estado) VALUES (@p0, 'PRENSA GRUPO', 0, 0, 0, 0)", clave)
+            Sql("INSERT INTO maquinas (clave, nombre, consumo_kw, precio_kw, linea, estado) VALUES (@p0, @p1, 0, 0, 0, 0)", clave, "PRENSA " & clave)
         Next
         If Sql("SELECT idturno FROM tblturnos").Rows.Count = 0 Then Sql("INSERT INTO tblturnos (Nombregrup) VALUES (@p0)", "TURNO PRUEBA")
         If Sql("SELECT clave FROM procesos").Rows.Count = 0 Then Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('INY', 'INYECCION', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Dim avisos As New List(Of String)
-        Dim turno As Object = Nothing, proceso As Object = Nothing
+        Dim turno As Object = Nothing, proceso As Object = Nothing, quedan As String() = Nothing
         EnLaOpcion(Of FrmIng04)("M50006", avisos, Sub(frm)
             Dim maquinas As DataGridView = CType(Campo(frm, "dgvMaquinas"), DataGridView)
             For Each clave As String In claves
@@ -237,14 +238,21 @@ Public Class IngenieriaTests
             turno = CType(Campo(frm, "CmbGrupo"), ComboBox).SelectedValue
             proceso = CType(Campo(frm, "CmbProceso"), ComboBox).SelectedValue
             Llama(frm, "ToolStripButton6_Click", frm, EventArgs.Empty)
+            Dim grupos As DataGridView = CType(Campo(frm, "DgvGrupo"), DataGridView)
+            grupos.CurrentCell = grupos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(3).Value.ToString.Trim = "MAQ-G2").Cells(3)
+            Using Comun.ContestaSi(avisos)
+                Llama(frm, "ToolStripButton7_Click", frm, EventArgs.Empty)
+            End Using
+            quedan = grupos.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value.ToString.Trim).Where(Function(c) c.StartsWith("MAQ-G")).ToArray()
         End Sub)
-        Dim dt As DataTable = Sql("SELECT idturno, proceso FROM grupos WHERE maquina IN ('MAQ-G1', 'MAQ-G2')")
+        Dim dt As DataTable = Sql("SELECT idturno, proceso FROM grupos WHERE maquina IN ('MAQ-G1', 'MAQ-G2', 'MAQ-G3')")
         For Each clave As String In claves
             Sql("DELETE FROM grupos WHERE maquina = @p0", clave)
             Sql("DELETE FROM maquinas WHERE clave = @p0", clave)
         Next
-        Assert.Equal("2 registro(s) asignados", avisos(0))
+        Assert.Equal("3 registro(s) asignados", avisos(0))
         Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal({"MAQ-G1", "MAQ-G3"}, quedan)
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(r)
                                                  Assert.Equal(CInt(turno), CInt(r("idturno")))
                                                  Assert.Equal(proceso.ToString.Trim, r("proceso").ToString.Trim)
@@ -261,6 +269,7 @@ Public Class IngenieriaTests
     Private Shared Sub BorraSiembra()
         Sql("DELETE FROM estruc_producto WHERE idprodu01 BETWEEN 9600 AND 9699")
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO BETWEEN 9600 AND 9699")
+        Sql("DELETE FROM unidad_conversion WHERE cidprodu01 BETWEEN 9600 AND 9699")
         Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9601")
         Sql("DELETE FROM procesos WHERE clave = @p0", "P96")
         Sql("DELETE FROM grupos WHERE maquina = @p0", "MAQ-9601")
@@ -350,7 +359,8 @@ Public Class IngenieriaTests
         SiembraProducto(9606, "MP9606", "MATERIA FACTOR DOS", 1)
         Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9602, 9606)")
         Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('PT9601', 'MP9602', 'MATERIA FACTOR', 9602, 0, 'MATERIA FACTOR', 3, '2', 1, 'P96'), ('PT9601', 'MP9606', 'MATERIA FACTOR DOS', 9606, 0, 'MATERIA FACTOR DOS', 3, '2', 1, 'P96')")
-        Sql("DELETE FROM unidad_conversion WHERE cidprodu01 IN (9602, 9606)")
+        Sql("DELETE FROM unidad_conversion WHERE cidprodu01 BETWEEN 9600 AND 9699")
+        Sql("INSERT INTO unidad_conversion (cidprodu01, codigop, nombrep, uenom, uanom, factconv, uidestruc, uidadmin) VALUES (9600, 'MP9600', 'MATERIA ANTES', 'KILOGRAMO', 'PIEZA', 1.25, 2, 1), (9607, 'MP9607', 'MATERIA DESPUES', 'KILOGRAMO', 'PIEZA', 0.75, 2, 1)")
         Dim avisos As New List(Of String)
         EnLaOpcion(Of FrmIng08)("M50010", avisos, Sub(frm)
             ' Cada título de unidad queda sobre su caja: la de estructura y la comercial (del anfitrión).
@@ -369,12 +379,14 @@ Public Class IngenieriaTests
             Assert.Equal(2.5D, CDec(dt.Rows(0)("factconv")))
             Assert.Equal("KILOGRAMO", dt.Rows(0)("uenom").ToString.Trim)
             Assert.Equal("PIEZA", dt.Rows(0)("uanom").ToString.Trim)
-            ' Eliminar: la fila elegida del factor, con la confirmación contestada que sí.
+            ' Eliminar: la fila elegida del factor (la de en medio), con la confirmación contestada que sí;
+            ' la rejilla queda con las otras dos y sus factores.
             Dim conversiones As DataGridView = CType(Campo(frm, "dgvConversiones"), DataGridView)
             conversiones.CurrentCell = conversiones.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codigo").Value.ToString.Trim = "MP9602").Cells("codigo")
             Using Comun.ContestaSi(avisos)
                 Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
             End Using
+            Assert.Equal({"MP9600 1.25", "MP9607 0.75"}, conversiones.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigo").Value.ToString.Trim & " " & CDec(r.Cells("fac").Value).ToString("0.##")).Where(Function(c) c.StartsWith("MP96")).ToArray())
         End Sub)
         Assert.True(Sql("SELECT ident FROM unidad_conversion WHERE cidprodu01 = @p0", 9602).Rows.Count = 0, String.Join(" | ", avisos))
         BorraSiembra()

@@ -13,12 +13,12 @@ Partial Public Class FrmAlm07
             If dgvCapas.RowCount = 0 Then
                 MsgBox("No hay elemento que agregar")
             Else
-                For i As Integer = 0 To dgvCapas.Rows.Count - 2 Step 1
+                For i As Integer = 0 To dgvCapas.Rows.Count - 1 Step 1
                     If CDbl(dgvCapas.Item(4, i).Value) > 0 Then
-                        sEntradas = sEntradas + CDbl(dgvCapas.Item(9, i).Value)
+                        sEntradas = sEntradas + CDbl(dgvCapas.Item(4, i).Value)
                     End If
                 Next
-                If sEntradas > CDbl(dgvMateriaPrima.Item(0, iRenEnter).Value) Then
+                If sEntradas > CDbl(dgvMateriaPrima.Item(cConsumos.Index, iRenEnter).Value) Then
                     MsgBox("No hay suficientes existencias", MsgBoxStyle.Exclamation)
                 Else
                     If sEntradas = 0 Then
@@ -44,7 +44,7 @@ Partial Public Class FrmAlm07
         Dim ban_Ubi As Integer
         ban_Ubi = CInt(iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where ccodigoproducto='" & Convert.ToString(Me.dgvMateriaPrima.Item(4, Me.iRenEnter).Value).Replace("'", "''") & "'", "I"))
         sQuery = Nothing
-        LidProd = dgvMateriaPrima.Item(9, iRenEnter).Value
+        LidProd = dgvMateriaPrima.Item(0, iRenEnter).Value
         If rdbFolio.Checked = True Then
             sFolio1 = Long.Parse(sFolio1.Substring(0, sFolio1.IndexOf(idMov)), Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
             sFolio2 = Long.Parse(sFolio2.Substring(0, sFolio2.IndexOf(idMov)), Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
@@ -64,7 +64,7 @@ Partial Public Class FrmAlm07
             End If
         ElseIf rdbLibre.Checked = True Then
             Dim sincod As String = Nothing
-            For i As Integer = 0 To dgvDestino.RowCount - 2 Step 1
+            For i As Integer = 0 To dgvDestino.RowCount - 1 Step 1
                 sincod = sincod & "'" & dgvDestino.Item(0, i).Value.ToString.Trim.Replace("'", "''") & "',"
             Next
             sincod = sincod.Substring(0, sincod.Length - 1)
@@ -77,7 +77,7 @@ Partial Public Class FrmAlm07
         For iord As Integer = 0 To dtsOrdProd.Rows.Count - 1 Step 1
             dCatidadMatera = iclsDevuelveDts.DevuelveValor("salida_act as entrada", "planea_produccion", "WHERE ident=" & dtsOrdProd(iord).Item("ident").ToString.Trim, "I")
             sQuery = dtsOrdProd(iord).Item(0)
-            For cap As Integer = 0 To dgvCapas.RowCount - 2 Step 1
+            For cap As Integer = 0 To dgvCapas.RowCount - 1 Step 1
                 If CDbl(dgvCapas.Item(4, cap).Value) > 0 Then
                     If lblCapa.Text <> "Asignación de Lotes" Then
                         lstCapas.Add(New Odbconnection.clsCapas() With {.sPedimento = dgvCapas.Item(0, cap).Value, .sFechaPedimento = dgvCapas.Item(14, cap).Value, .sAduana = dgvCapas.Item(15, cap).Value, .dUnidades = dgvCapas.Item(10, cap).Value, .sCodigoP = dgvMateriaPrima.Item(4, iRenEnter).Value, .sCodigoA = dgvMateriaPrima.Item(2, iRenEnter).Value, .iIdCapas = dgvCapas.Item(11, cap).Value, .sOrdProd = sQuery})
@@ -85,12 +85,13 @@ Partial Public Class FrmAlm07
                         Dim sCapaLote As Odbconnection.clsCapas = New Odbconnection.clsCapas
                         sCapaLote.sNumeroLote = dgvCapas.Item(0, cap).Value & "-D"
                         sCapaLote.sFechaFabricacion = dgvCapas.Item(1, cap).Value
-                        sCapaLote.sFechaCaducidad = dgvCapas.Item(16, cap).Value
-                        sCapaLote.dUnidades = dgvCapas.Item(17, cap).Value
-                        sCapaLote.sCodigoP = dgvMateriaPrima.Item(4, iRenEnter).Value
-                        sCapaLote.sCodigoA = dgvMateriaPrima.Item(2, iRenEnter).Value
-                        sCapaLote.iIdCapas = dgvCapas.Item(7, cap).Value
+                        sCapaLote.sFechaCaducidad = dgvCapas.Item(2, cap).Value
+                        sCapaLote.dUnidades = dgvCapas.Item(4, cap).Value
+                        sCapaLote.sCodigoP = dgvMateriaPrima.Item(1, iRenEnter).Value
+                        sCapaLote.sCodigoA = dgvMateriaPrima.Item(3, iRenEnter).Value
+                        sCapaLote.iIdCapas = dgvCapas.Item(5, cap).Value
                         sCapaLote.sOrdProd = sQuery
+                        sCapaLote.iPartida = 0
                         lstCapas.Add(sCapaLote)
                     End If
                 End If
@@ -100,7 +101,7 @@ Partial Public Class FrmAlm07
         Dim iCantPorcent As Double
         Dim iMovMateria As Double = 0
         For i As Integer = 0 To lstCapas.Count - 1 Step 1
-            If lstCapas(i).sCodigoP = dgvMateriaPrima.Item(3, iRenEnter).Value Then
+            If lstCapas(i).sCodigoP = dgvMateriaPrima.Item(1, iRenEnter).Value Then
                 iCantPorcent = lstCapas(i).dUnidades / sSaldo
                 For m As Integer = 0 To dtsOrdProd.Rows.Count - 1 Step 1
                     dCatidadMatera = iclsDevuelveDts.DevuelveValor("salida_act as entrada", "planea_produccion", "WHERE ident=" & dtsOrdProd(m).Item("ident").ToString.Trim, "I")
@@ -112,12 +113,12 @@ Partial Public Class FrmAlm07
             End If
         Next
         dgvMateriaPrima.Rows(iRenEnter).Selected = True
-        dgvMateriaPrima.CurrentCell = dgvMateriaPrima.Item(14, iRenEnter)
-        dgvMateriaPrima.Item(26, iRenEnter).Value = FormatNumber(dsuma, iDecimalesUnidades)
+        dgvMateriaPrima.CurrentCell = dgvMateriaPrima.Item(1, iRenEnter)
+        dgvMateriaPrima.Item(4, iRenEnter).Value = FormatNumber(dsuma, iDecimalesUnidades)
         Me.pnlMovCapas.Visible = False
         Me.PnlRango.Enabled = True
         dgvMateriaPrima.Focus()
-        dgvMateriaPrima.CurrentCell = dgvMateriaPrima.Rows.Item(dgvMateriaPrima.CurrentRow.Index).Cells(22)
+        dgvMateriaPrima.CurrentCell = dgvMateriaPrima.Rows.Item(dgvMateriaPrima.CurrentRow.Index).Cells(4)
         dgvMateriaPrima.RefreshEdit()
     End Sub
     Private Sub tsbCancelaLote_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbCancelaLote.Click

@@ -194,14 +194,10 @@ Partial Public Class FrmAlm07
                                                                                      dtCapa(fila).Item("ccodigoproducto").ToString.Trim,
                                                                                      dtCapa(fila).Item("cnombreproducto").ToString.Trim,
                                                                                      FormatNumber(existeProd, OdbConnection.iDecimalesUnidades),
-                                                                                     OdbConnection.lstCapas(filaC).dUnidades, dgvMateriaPrima.Item(7, colP).Value, dtCapa(fila).Item("ident").ToString.Trim,
+                                                                                     OdbConnection.lstCapas(filaC).dUnidades, dgvMateriaPrima.Item("almacenMP", colP).Value, dtCapa(fila).Item("ident").ToString.Trim,
                                                                                      dtCapa(fila).Item("cidproducto").ToString.Trim, dtCapa(fila).Item("cidunidadbase").ToString.Trim)
 
                                                             pCostoPiezas = OdbConnection.lstCapas(filaC).sCostoCapa
-                                                            ' iPartida is tied to the distribution row count
-                                                            ' after the add. With 3 rows it becomes 60 here, and
-                                                            ' 90 in the branch below.
-                                                            OdbConnection.lstCapas(filaC).iPartida = dgvDistribucion.Rows.Count * 20
 
                                                             If lValida = 4 Then
                                                                 Exit For
@@ -232,11 +228,10 @@ Partial Public Class FrmAlm07
                                                                                      dtCapa(fila).Item("ccodigoproducto").ToString.Trim,
                                                                                      dtCapa(fila).Item("cnombreproducto").ToString.Trim,
                                                                                      FormatNumber(existeProd, OdbConnection.iDecimalesUnidades),
-                                                                                     OdbConnection.lstCapas(filaC).dUnidades, dgvMateriaPrima.Item(7, colP).Value, dtCapa(fila).Item("ident").ToString.Trim,
+                                                                                     OdbConnection.lstCapas(filaC).dUnidades, dgvMateriaPrima.Item("almacenMP", colP).Value, dtCapa(fila).Item("ident").ToString.Trim,
                                                                                      dtCapa(fila).Item("cidproducto").ToString.Trim, dtCapa(fila).Item("cidunidadbase").ToString.Trim)
 
                                                             pCostoPiezas = OdbConnection.lstCapas(filaC).sCostoCapa
-                                                            OdbConnection.lstCapas(filaC).iPartida = dgvDistribucion.Rows.Count * 30
 
                                                             If lValida = 4 Then
                                                                 Exit For
@@ -257,9 +252,7 @@ Partial Public Class FrmAlm07
 
                                     ' Once the distribution grid reaches 25 rows while a layered
                                     ' control type is active, lValida returns to 1 and sTipoCapa
-                                    ' to 0, and the loop over raw-material rows stops. Because
-                                    ' sTipoCapa is then 0, the check after the order loop takes
-                                    ' the direct distribucion() path.
+                                    ' to 0, and the loop over raw-material rows stops.
                                     If dgvDistribucion.Rows.Count >= 25 And sTipoCapa <> 0 Then
                                         lValida = 1
                                         sTipoCapa = 0
@@ -287,32 +280,15 @@ Partial Public Class FrmAlm07
 
                     dgvDistribucion.PerformLayout()
 
-                    ' The value 9 is not in this list, so a final control value of 9 goes straight
-                    ' to distribucion() like an unlayered product.
-                    If sTipoCapa = 28 Or
-                    sTipoCapa = 20 Or
-                    sTipoCapa = 12 Or
-                    sTipoCapa = 25 Or
-                    sTipoCapa = 17 Then
-                        ' With a layered control type still active, the range panel is shown and
-                        ' the menu, document and proration groups are disabled until it is
-                        ' handled.
-                        PnlRango.Visible = True
-                        pnlMenu.Enabled = False
-                        grbDocto.Enabled = False
-                        grbProrra.Enabled = False
-                        dgvMateriaPrima.Rows.Clear()
-                    Else
-                        ' distribucion() runs before ajustar(). In both branches the raw-material
-                        ' grid is cleared afterward, so quantities must be entered again.
-                        distribucion()
-                        ajustar()
-                        PnlRango.Visible = False
-                        pnlMenu.Enabled = True
-                        grbDocto.Enabled = True
-                        grbProrra.Enabled = True
-                        dgvMateriaPrima.Rows.Clear()
-                    End If
+                    ' distribucion() runs before ajustar(), for layered products too. The
+                    ' raw-material grid is cleared afterward, so quantities must be entered again.
+                    distribucion()
+                    ajustar()
+                    PnlRango.Visible = False
+                    pnlMenu.Enabled = True
+                    grbDocto.Enabled = True
+                    grbProrra.Enabled = True
+                    dgvMateriaPrima.Rows.Clear()
                 Else
                     MsgBox("No se ha introducido cantidades para su distribución")
 

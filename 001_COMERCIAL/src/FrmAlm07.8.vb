@@ -143,7 +143,7 @@ Partial Public Class FrmAlm07
                         If sTipoSistema = "AdminPAQ" Then
                             iTipoControl = iclsDevuelveDts.DevuelveValor("CCONTROL01", "mgw10005", "where CCODIGOP01='" & Convert.ToString(dgvMateriaPrima.Item(0, dgvMateriaPrima.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
                         ElseIf sTipoSistema = "LORLEREL I COMERCIAL" Then
-                            iTipoControl = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where CCODIGOPRODUCTO='" & Convert.ToString(dgvMateriaPrima.Item(11, dgvMateriaPrima.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
+                            iTipoControl = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where CCODIGOPRODUCTO='" & Convert.ToString(dgvMateriaPrima.Item(1, dgvMateriaPrima.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
                         End If
                         If iTipoControl = "28" Or iTipoControl = "12" Or iTipoControl = "20" Or iTipoControl = "25" Then
                             ponerCapasMultiples(iTipoControl)
@@ -159,7 +159,7 @@ Partial Public Class FrmAlm07
 
     Private Sub dgvMateriaPrima_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgvMateriaPrima.CellBeginEdit
         Try
-            If e.ColumnIndex = 1 Then
+            If e.ColumnIndex = cantidadMP.Index Then
                 ' This is an Integer here, so an empty or non-numeric lookup result makes the
                 ' assignment throw. The catch at the end of the method reports it.
                 Dim iTipoControl As Integer
@@ -167,10 +167,10 @@ Partial Public Class FrmAlm07
 
                 If sTipoSistema = "AdminPAQ" Then
                     ' AdminPAQ takes the product code from column 0 and the Comercial system from
-                    ' column 11. Quotes are doubled so the code stays inside the SQL literal.
+                    ' column 1 (codigoMP). Quotes are doubled so the code stays inside the SQL literal.
                     iTipoControl = iclsDevuelveDts.DevuelveValor("CCONTROL01", "mgw10005", "where CCODIGOP01='" & Convert.ToString(dgvMateriaPrima.Item(0, dgvMateriaPrima.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
                 ElseIf sTipoSistema = "LORLEREL I COMERCIAL" Then
-                    iTipoControl = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where CCODIGOPRODUCTO='" & Convert.ToString(dgvMateriaPrima.Item(11, dgvMateriaPrima.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
+                    iTipoControl = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where CCODIGOPRODUCTO='" & Convert.ToString(dgvMateriaPrima.Item(1, dgvMateriaPrima.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
                 End If
 
                 ' Control types 28, 12, 20 and 25 use the multiple-layer panel. 17 (lots) and 9
@@ -229,9 +229,9 @@ Partial Public Class FrmAlm07
                         pnlMovCapas.Visible = True
                     End If
 
-                    ' Column 8 must be positive. Otherwise the method exits before enabling
+                    ' The consumption must be positive. Otherwise the method exits before enabling
                     ' PnlRango or loading layers.
-                    If dgvMateriaPrima.Item(8, dgvMateriaPrima.CurrentRow.Index).Value > 0 Then
+                    If dgvMateriaPrima.Item(cConsumos.Index, dgvMateriaPrima.CurrentRow.Index).Value > 0 Then
                         pnlMovCapas.Visible = True
                     Else
                         MsgBox("No hay suficientes existencias para realizar esta operación", MsgBoxStyle.Information)
@@ -241,8 +241,8 @@ Partial Public Class FrmAlm07
                     PnlRango.Enabled = True
 
                     If tipoMovimiento = "Entrada" Then
-                        ' Layers are loaded only for entries, using the values in columns 9 and 6.
-                        llenarCapas(dgvMateriaPrima.Item(9, dgvMateriaPrima.CurrentRow.Index).Value, dgvMateriaPrima.Item(6, dgvMateriaPrima.CurrentRow.Index).Value, sTipoCapa)
+                        ' Layers are loaded only for entries, using the row's code and warehouse.
+                        llenarCapas(dgvMateriaPrima.Item(1, dgvMateriaPrima.CurrentRow.Index).Value, dgvMateriaPrima.Item(3, dgvMateriaPrima.CurrentRow.Index).Value, sTipoCapa)
                     End If
 
                 End If

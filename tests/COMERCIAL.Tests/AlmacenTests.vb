@@ -698,9 +698,9 @@ Public Class AlmacenTests
     End Sub
 
     ' Trabajo: FrmAlm07 Entradas por devolución. La orden 9471 (OP registrada en transacciodocto)
-    ' consumió 10 de cada materia prima; se buscan sus órdenes, se elige la 9471, se analiza, se
-    ' devuelven 4 de MP001 y 3 de MP002 y Guardar asienta la entrada del concepto 1, que Modificación
-    ' seguimiento abre.
+    ' consumió 10 de cada materia prima (MP002 por lotes, del lote LT9471); se buscan sus órdenes, se
+    ' elige la 9471, se analiza, se devuelven 4 de MP001 y, en el panel de lotes, 3 de MP002, y Guardar
+    ' asienta la entrada del concepto 1, que Modificación seguimiento abre.
     <Fact>
     Public Sub EntradaPorDevolucionRegresaLaMateriaPrimaAlAlmacen()
         AbreEmpresaDemo()
@@ -709,6 +709,11 @@ Public Class AlmacenTests
             Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
                 "VALUES (9471, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', 10, 10, @p1, 0, 1, @p4, 0, 0, 0, 1)", renglon)
         Next
+        Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=17 WHERE CIDPRODUCTO=3")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE) VALUES (9471, 33)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1) VALUES (9471, 9471, 33, 3, 1, 10, '9471->OP')")
+        Sql("INSERT INTO admCapasProducto (CIDCAPA, CIDPRODUCTO, CIDALMACEN, CTIPOCAPA, CNUMEROLOTE, CFECHA, CFECHAFABRICACION, CFECHACADUCIDAD) VALUES (9471, 3, 1, 3, 'LT9471', '20260101', '20260101', '20301231')")
+        Sql("INSERT INTO admMovimientosCapas (CIDMOVIMIENTO, CIDCAPA, CFECHA, CUNIDADES) VALUES (9471, 9471, '20260101', 10)")
         Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
         Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9471, '', '01/12/2026', 'OP')")
@@ -727,9 +732,13 @@ Public Class AlmacenTests
                     Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
                     Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
-                    ' Las dos cantidades capturadas (4 de MP001 y 3 de MP002) pasan a la distribución.
+                    ' Las dos cantidades capturadas (4 de MP001 y 3 de MP002) pasan a la distribución; la de
+                    ' MP002 abre el panel de lotes, que lista el lote que salió a la orden.
                     fila(frm.dgvMateriaPrima, "codigoMP", "MP001").Cells("cantidadMP").Value = "4"
-                    fila(frm.dgvMateriaPrima, "codigoMP", "MP002").Cells("cantidadMP").Value = "3"
+                    frm.dgvMateriaPrima.CurrentCell = fila(frm.dgvMateriaPrima, "codigoMP", "MP002").Cells("cantidadMP")
+                    frm.dgvMateriaPrima.BeginEdit(False)
+                    frm.dgvCapas.Rows(0).Cells(4).Value = "3"
+                    Llama(frm, "tsbAceptaLote_Click", frm, EventArgs.Empty)
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvDistribucion.RowCount = 2, frm.dgvDistribucion.RowCount & ": " & String.Join(" | ", avisos))
                     Assert.Equal(4D, CDec(fila(frm.dgvDistribucion, "codigoProMP", "MP001").Cells("cantidadProMP").Value))
@@ -740,7 +749,9 @@ Public Class AlmacenTests
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY P.CCODIGOPRODUCTO", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
-                Assert.Equal("1|MP001|1|4", String.Join("|", movs.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+                ' El movimiento de MP002 toma las unidades de su lote devuelto (LT9471-D), que sube a 3.
+                Assert.Equal({"1|MP001|1|4", "1|MP002|1|3"}, movs.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                Assert.Equal(3D, CDec(Sql("SELECT CEXISTENCIA FROM admCapasProducto WHERE CNUMEROLOTE='LT9471-D'")(0)(0)))
                 ' actualizaPlaneacion resta lo devuelto de la salida de cada materia prima.
                 Dim plan = Sql("SELECT CAST(salida_act AS int) FROM planea_produccion WHERE orden=9471 AND seccion=3 ORDER BY codigo")
                 Assert.Equal({6, 7}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)
@@ -766,8 +777,11 @@ Public Class AlmacenTests
             Sql("DELETE FROM tblconceptostk WHERE ident=9471 AND ctipodoc=1000")
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
-            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0", ultimo)
-            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)
+            Sql("DELETE FROM admMovimientosCapas WHERE CIDCAPA IN (SELECT CIDCAPA FROM admCapasProducto WHERE CNUMEROLOTE LIKE 'LT9471%')")
+            Sql("DELETE FROM admCapasProducto WHERE CNUMEROLOTE LIKE 'LT9471%'")
+            Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=1 WHERE CIDPRODUCTO=3")
+            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0 OR CIDDOCUMENTO=9471", ultimo)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0 OR CIDDOCUMENTO=9471", ultimo)
             Sql("DELETE FROM planea_produccion WHERE orden=9471")
         End Try
     End Sub

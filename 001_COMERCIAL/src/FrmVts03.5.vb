@@ -231,7 +231,7 @@ Partial Public Class FrmVts03
     End Sub
 
     Private Sub txtDCantPar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDCantPar.KeyPress
-        ICLSLlenaControl.numeros(e, txtDCantPar, 3, OdbConnection.iDecimalesUnidades)
+        ICLSLlenaControl.numeros(e, txtDCantPar, 10, OdbConnection.iDecimalesUnidades)
     End Sub
 
     Private Sub txtDCantPar_TextChanged(sender As Object, e As EventArgs) Handles txtDCantPar.TextChanged

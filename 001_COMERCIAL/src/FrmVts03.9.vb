@@ -84,14 +84,14 @@ Partial Public Class FrmVts03
                 If totalC < decMin Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El total de unidades parciales no puede ser menor que lo solicitado por el cliente", 9)
                     ICLSLlenaControl.BloqueaControl(Me, False)
-                    datCargados = 3
+                    datCargados = 1
                     Exit Sub
                 End If
 
                 If totalC > decMax Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El total de unidades parciales no puede ser mayor que lo solicitado por el cliente más el " & Convert.ToInt32((porcentaje * 100)) & "%", 15)
                     ICLSLlenaControl.BloqueaControl(Me, False)
-                    datCargados = 4
+                    datCargados = 1
                     Exit Sub
                 End If
 
@@ -223,7 +223,7 @@ Partial Public Class FrmVts03
             MessageBox.Show(ex.Message)
         End Try
         ICLSLlenaControl.BloqueaControl(Me, False)
-        datCargados = 6
+        datCargados = 1
     End Sub
 
     Private Function LiteralCadena(ByVal valor As String) As String

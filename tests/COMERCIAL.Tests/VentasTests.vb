@@ -382,14 +382,21 @@ Public Class VentasTests
         Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
         ' Con otros pedidos pendientes, el usuario elige el sembrado en la lista (por su folio).
         Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
-        If CStr(pedidos.CurrentRow.Cells("folioP").Value) <> CStr(folio) Then
-            recargo = False
-            pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("folioP").Value) = CStr(folio)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-            Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
-        End If
+        If CStr(pedidos.CurrentRow.Cells("folioP").Value) <> CStr(folio) Then EligePedido(frm, folio)
         Assert.Equal(CStr(folio), CStr(pedidos.CurrentRow.Cells("folioP").Value))
         Return frm
     End Function
+
+    ' Un clic en el pedido de la lista carga sus partidas (BackgroundWorker2) y las entregas de la partida (BackgroundWorker3).
+    Private Shared Sub EligePedido(frm As FrmVts03, folio As Integer)
+        Dim recargo As Boolean = False
+        AddHandler CType(Campo(frm, "BackgroundWorker2"), ComponentModel.BackgroundWorker).RunWorkerCompleted, Sub() recargo = True
+        Dim entregas As ComponentModel.BackgroundWorker = CType(Campo(frm, "BackgroundWorker3"), ComponentModel.BackgroundWorker)
+        Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
+        pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("folioP").Value) = CStr(folio)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Espera(Function() recargo AndAlso CByte(Campo(frm, "datCargados")) = 1 AndAlso Not entregas.IsBusy)
+        Assert.Equal({CStr(folio)}, CType(Campo(frm, "dgvDetallesP"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("folioD").Value)).Distinct().ToArray())
+    End Sub
 
     ' El pedido de 10 piezas se reparte en dos entregas (4 y 6) con "Crear Entrega Parcial" y "Guardar Entregas".
     <Fact>
@@ -408,7 +415,7 @@ Public Class VentasTests
                                 Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
                             Next
                             Llama(frm, "tstGuardarCambiosEP_Click", frm, EventArgs.Empty)
-                            Espera(Function() CByte(Campo(frm, "datCargados")) = 6)
+                            Espera(Function() Not CType(Campo(frm, "BackgroundWorker5"), ComponentModel.BackgroundWorker).IsBusy)
                             frm.Close()
                         End Sub)
             Assert.Empty(avisos)
@@ -426,11 +433,16 @@ Public Class VentasTests
     End Sub
 
     ' Una sola entrega de 3 de las 10 piezas: Guardar avisa que el total es menor y deja la forma
-    ' desbloqueada; se agrega otra de 7 y se guardan.
+    ' desbloqueada; se agrega otra de 7 y se guardan. Luego se elige otro pedido (9406, de 20.5), que
+    ' carga sus partidas, se teclean 12.0 (con un decimal en unidades), Guardar avisa que es menor y
+    ' se vuelve a elegir el 9403.
     <Fact>
     Public Sub EntregasParcialesSeCorrigenTrasUnTotalMenor()
         AbreEmpresaDemo()
         SiembraPedido(9403)
+        SiembraPedido(9406)
+        Sql("UPDATE admMovimientos SET CUNIDADES=20.5, CUNIDADESPENDIENTES=20.5 WHERE CIDMOVIMIENTO=@p0", 9406)
+        Dim decimales As Integer = OdbConnection.iDecimalesUnidades
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
         Try
@@ -457,13 +469,23 @@ Public Class VentasTests
                             Dim entregas As DataGridView = CType(Campo(frm, "dgvEntregasP"), DataGridView)
                             Assert.Equal(2, entregas.RowCount)
                             Assert.True(entregas.Rows.Cast(Of DataGridViewRow).All(Function(r) Not IsDBNull(r.Cells("ident").Value)))
+                            EligePedido(frm, 9406)
+                            OdbConnection.iDecimalesUnidades = 1
+                            Teclea(frm, "txtDCantPar_KeyPress", CType(Campo(frm, "txtDCantPar"), TextBox), "12.0")
+                            Assert.Equal("12.0", CType(Campo(frm, "txtDCantPar"), TextBox).Text)
+                            Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
+                            guarda()
+                            Assert.Equal("El total de unidades parciales no puede ser menor que lo solicitado por el cliente", CType(Campo(frm, "lblMensajes"), Label).Text)
+                            EligePedido(frm, 9403)
                             frm.Close()
                         End Sub)
             Assert.Empty(avisos)
             Assert.Equal(2, Sql("SELECT CANTIDAD FROM log_entregas_parciales WHERE FPEDIDO=@p0", 9403).Rows.Count)
         Finally
             t.Stop()
+            OdbConnection.iDecimalesUnidades = decimales
             BorraPedido(9403)
+            BorraPedido(9406)
         End Try
     End Sub
 

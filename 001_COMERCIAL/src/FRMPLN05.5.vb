@@ -45,7 +45,7 @@ Partial Public Class FRMPLN05
             Select Case Operacion
                 Case e_Guarda
                     For Each movimiento As Decimal In movimientosGuardar
-                        ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET movdestino=@p0 WHERE cidmovim01=@p1 AND movdestino=0", Val(grupoGuardar), movimiento)
+                        ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET movdestino=@p0, cfechaex01=@p1 WHERE cidmovim01=@p2 AND movdestino=0", Val(grupoGuardar), dtpFechaEnt.Value.Date, movimiento)
                     Next
                 Case e_Elimina
                     ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET movdestino=0 WHERE movdestino=@p0", Val(folioPedido))

@@ -547,8 +547,8 @@ Partial Class FRMPLN05
         Me.Panel3.Controls.Add(Me.Label16)
         Me.Panel3.Controls.Add(Me.Label10)
         Me.Panel3.Controls.Add(Me.dtpFechaEnt)
-        Me.Panel3.Controls.Add(Me.Panel5)
         Me.Panel3.Controls.Add(Me.txtFolio)
+        Me.Panel3.Controls.Add(Me.Panel5)
         Me.Panel3.Location = New System.Drawing.Point(0, 30)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(334, 88)

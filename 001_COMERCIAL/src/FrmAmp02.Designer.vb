@@ -439,7 +439,7 @@ Partial Class FrmAmp02
         Me.dgvMezclas.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle19
         Me.dgvMezclas.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvMezclas.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.codigoM, Me.nombreM})
-        Me.dgvMezclas.Location = New System.Drawing.Point(-121, 714)
+        Me.dgvMezclas.Location = New System.Drawing.Point(8, 364)
         Me.dgvMezclas.MultiSelect = False
         Me.dgvMezclas.Name = "dgvMezclas"
         Me.dgvMezclas.ReadOnly = True

@@ -290,25 +290,25 @@ Public Class AlmacenTests
         Sql("DELETE FROM planea_produccion WHERE orden=@p0", orden)
         Sql("DELETE FROM seguimiento WHERE cfolio=@p0 AND tipodoc='OP'", orden)
         Sql("DELETE FROM cat_sustitutos WHERE cidprodu01=1 AND cidprodu02 IN (2, 3) AND cidprodu03 IN (2, 3, 9402)")
-        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9402, 9408)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9402, 9408, 9409)")
     End Sub
 
     ' Trabajo: FrmAmp02 Sustituir, desde el menú (abre dentro de la pantalla). La orden se carga por su clave; cada materia prima que
     ' se elige lista sus sustitutos; al sustituir MP001 por MP9402 planea_produccion queda con el producto
-    ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos. En la orden 9408, con la mezcla
-    ' MZ9408 (sección 4) y sus materias primas de 2.5, MP001 se sustituye igual; una sustitución que falla (su renglón
-    ' ya no está) no dice que terminó.
+    ' nuevo sin aviso de error, y la otra materia prima vuelve a listar los suyos. En la orden 9408, con las mezclas
+    ' MZ9408 (MP001) y MZ9409 (MP002), de 2.5, MP001 se sustituye igual; la rejilla de mezclas se ve en la forma y al
+    ' elegir la segunda ofrece MP002, que también se sustituye; una sustitución que falla (su renglón ya no está) no dice que terminó.
     <Fact>
     Public Sub SustitucionDeMateriaPrimaCambiaElProductoDeLaOrden()
         AbreEmpresaDemo()
         BorraOrdenSustitucion(9408)
         SiembraOrdenSustitucion(9402)
-        For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9408", 9408, 4}, New Object() {"MZ9408", "MP001", 2, 3}, New Object() {"MZ9408", "MP002", 3, 3}}
+        For Each renglon In {New Object() {"0", "PT001", 1, 1}, New Object() {"PT001", "MZ9408", 9408, 4}, New Object() {"MZ9408", "MP001", 2, 3}, New Object() {"PT001", "MZ9409", 9409, 4}, New Object() {"MZ9409", "MP002", 3, 3}}
             Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cnombrep01, cantidad, reservado, salida_act, bcierrecos) " &
                 "VALUES (9408, 'K01', 'OP', '', @p0, @p1, @p2, @p2, @p3, 1, @p1, 2.5, 0, 0, 0)", renglon(0), renglon(1), renglon(2), renglon(3))
         Next
         Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie) VALUES (9408, 21, 'OP', '')")
-        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9408, 'MZ9408', 'MEZCLA 9408')")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9408, 'MZ9408', 'MEZCLA 9408'), (9409, 'MZ9409', 'MEZCLA 9409')")
         Dim avisos As New List(Of String)
         Dim elige = Sub(grid As DataGridView, columna As String, codigo As String) grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value).Trim = codigo).Cells(columna)
         Dim codigos = Function(grid As DataGridView, columna As String) String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value).Trim).OrderBy(Function(c) c))
@@ -336,13 +336,19 @@ Public Class AlmacenTests
                 Assert.Equal("MP001,MP002", codigos(frm.dgvMPS, "codigoMPS"))
                 frm.txtCProduccion.Text = "9408K01->OP"
                 Llama(frm, "txtCProduccion_LostFocus", frm, EventArgs.Empty)
-                Assert.Equal("MZ9408", codigos(frm.dgvMezclas, "codigoM"))
+                Assert.Equal("MZ9408,MZ9409", codigos(frm.dgvMezclas, "codigoM"))
+                Assert.True(frm.dgvMezclas.Visible AndAlso frm.ClientRectangle.Contains(frm.dgvMezclas.Bounds), frm.dgvMezclas.Bounds.ToString)
                 sustituye(frm, "MP001", "MP9402")
                 Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
-                Assert.Equal("MP002,MP9402", codigos(frm.dgvMP, "codigoMP"))
-                Assert.Empty(avisos)
-                Sql("DELETE FROM planea_produccion WHERE orden=9408 AND codigo='MP002'")
+                Assert.Equal("MP9402", codigos(frm.dgvMP, "codigoMP"))
+                elige(frm.dgvMezclas, "codigoM", "MZ9409")
+                Assert.Equal("MP002", codigos(frm.dgvMP, "codigoMP"))
                 sustituye(frm, "MP002", "MP001")
+                Assert.True(frm.lblMensajes.Text = "Proceso terminado... Puede continuar", frm.lblMensajes.Text & ": " & String.Join(" | ", avisos))
+                Assert.Equal("MP001", codigos(frm.dgvMP, "codigoMP"))
+                Assert.Empty(avisos)
+                Sql("DELETE FROM planea_produccion WHERE orden=9408 AND padre='MZ9409'")
+                sustituye(frm, "MP001", "MP002")
                 Assert.NotEqual("Proceso terminado... Puede continuar", frm.lblMensajes.Text)
                 Assert.Single(avisos)
             End Sub)

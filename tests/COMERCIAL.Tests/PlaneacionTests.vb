@@ -314,7 +314,8 @@ Public Class PlaneacionTests
     ' pedidos 9628 (3 piezas) y 9629 (4), cada uno de dos partidas (la segunda de MP001) con un renglón de
     ' seguimiento por partida, como los deja Liberación: cada partida sale una vez, una fila agrupada de 7
     ' con su componente; PT001 lleva en cada pedido su hijo MP002 (sección 2, sufijo 2, como los escribe la explosión),
-    ' que sale en los componentes con 0.5 por pieza; Aceptar los agrupa en la orden 9628 (movdestino de sus renglones del plan).
+    ' que sale en los componentes con 0.5 por pieza; Aceptar los agrupa en la orden 9628 (movdestino de sus renglones del plan)
+    ' con su fecha de entrega; el cuadro Orden, delante de su borde, la vuelve a abrir.
     <Fact>
     Public Sub AgrupacionDeDosPedidosDelMismoProductoSeGuarda()
         AbreEmpresaDemo()
@@ -356,6 +357,13 @@ Public Class PlaneacionTests
             Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso agrupado.Rows.Count = 0)
             Assert.Equal("Se agruparon las órdenes en la orden 9628", CType(Campo(frm, "lblMensajes"), Label).Text)
+            Dim orden As TextBox = CType(Campo(frm, "txtFolio"), TextBox)
+            Assert.Same(orden, orden.Parent.GetChildAtPoint(New Drawing.Point(orden.Left + orden.Width \ 2, orden.Top + orden.Height \ 2)))
+            orden.Text = "9628"
+            Llama(frm, "txtFolio_LostFocus", orden, EventArgs.Empty)
+            Assert.Empty(avisos)
+            Assert.Equal(New Date(2030, 1, 15), CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value.Date)
+            Assert.Equal(6, componentes.Rows.Count)
         End Using
         Assert.Equal(6, CInt(Sql("SELECT COUNT(*) FROM planea_produccion WHERE orden IN (9628, 9629) AND movdestino=9628")(0)(0)))
         BorraPedidos()

@@ -36,8 +36,8 @@ Partial Public Class FrmCmp01
 
     Private Sub DgvCompras_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvCompras.CellEndEdit
         Try
-            ' Branches on the columna field rather than e.ColumnIndex, so columna must hold the
-            ' column being edited.
+            ' The branches follow the cell whose edit ends (after Tab, columna still named the cell left).
+            columna = e.ColumnIndex
             If columna = Ccodigo.Index Then
                 obtenerPrd()
             ElseIf columna = Cprecio.Index Then

@@ -64,6 +64,14 @@ Partial Public Class FrmCng01
         End If
     End Sub
 
+    Private Sub dgvAutorProcesos_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvAutorProcesos.CellContentClick
+        ' The tick reaches the table and the user's sum as it is made.
+        If e.ColumnIndex = dgvAutorProcesos.Columns("autoproces").Index Then
+            dgvAutorProcesos.EndEdit()
+            AgregarAutorProcesos()
+        End If
+    End Sub
+
     Private Sub AgregarAutorProcesos()
         Dim dmensaje As Integer
         dmensaje = 0

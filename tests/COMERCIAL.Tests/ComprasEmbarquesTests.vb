@@ -233,7 +233,7 @@ Public Class ComprasEmbarquesTests
     End Sub
 
     ' Órden de compra desde el menú, con unidades a 1 decimal: Nuevo, el proveedor y dos partidas
-    ' (producto de la búsqueda, cantidad con decimales; el precio escrito, o el de lista del proveedor,
+    ' (producto de la búsqueda, cantidad con decimales tecleada tras Tab; el precio escrito, o el de lista del proveedor,
     ' 45.19, con sus 2 decimales) dan el total de productos; el Iva tecleado suma las dos partidas en el
     ' subtotal; importes y total van en los decimales del precio, el total a la vista junto a su
     ' etiqueta; Tab sin celda actual (Mono, desde la última celda) no avisa nada; Guardar la deja en
@@ -256,7 +256,6 @@ Public Class ComprasEmbarquesTests
                     Dim escribe = Sub(columna As String, fila As Integer, valor As String)
                                       compras.CurrentCell = compras.Item(columna, fila)
                                       compras.CurrentCell.Value = valor
-                                      frm.GetType().GetField("columna", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, compras.CurrentCell.ColumnIndex)
                                       Llama(frm, "DgvCompras_CellEndEdit", compras, New DataGridViewCellEventArgs(compras.CurrentCell.ColumnIndex, fila))
                                   End Sub
                     Dim lector As ComponentModel.BackgroundWorker = CType(Campo(frm, "bgwLlenar"), ComponentModel.BackgroundWorker)

@@ -70,8 +70,9 @@ Public Class ConfiguracionTests
     End Sub
 
     ' Control de Procesos (FrmCng01) desde el menú termina de cargar (sólo con su pestaña; las rejillas de correos
-    ' que quita no se tocan); los procesos marcados a un usuario se guardan como la suma de
-    ' sus valores (autoproces) y se ven marcados al volver a elegirlo tras la recarga; cada proceso queda
+    ' que quita no se tocan); las casillas marcadas con clic a un usuario y luego a otro, sin otro clic tras la
+    ' última y con un solo Guardar, se guardan como la suma de los valores de cada uno (autoproces) y se ven
+    ' marcadas al volver a elegirlo tras la recarga; cada proceso queda
     ' controlado (validar) mientras algún usuario lo tenga, y un segundo Guardar no lo cambia. Al cerrar,
     ' con Control de Procesos de valor 2, que la suma del usuario (5122) lleva, su opción M41003 queda habilitada.
     <Fact>
@@ -84,8 +85,8 @@ Public Class ConfiguracionTests
         Sql("UPDATE tblconfiguraciontk SET valor = 2 WHERE ctipodoc = 110 AND ident = 24")
         Sql("INSERT INTO tblconfiguraciontk(ident, valor, descrip, validar, ctipodoc) VALUES (91, 1024, 'PRUEBA A', 0, 110), (92, 2048, 'PRUEBA B', 1, 110), (93, 4096, 'PRUEBA C', 1, 110)")
         OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-        Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
-        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, autoproces) VALUES (9611, 'PRUEBA', '', 'PROCESOS', 'prc9611', 1, 0, 0)" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF")
+        Sql("DELETE FROM tbl00001tk WHERE iduser IN (9611, 9612)")
+        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, autoproces) VALUES (9611, 'PRUEBA', '', 'PROCESOS', 'prc9611', 1, 0, 0), (9612, 'OTRO', '', 'PROCESOS', 'prc9612', 1, 0, 0)" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF")
         OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         Dim avisos As New List(Of String)
         Dim marcas As New List(Of Object)
@@ -97,13 +98,16 @@ Public Class ConfiguracionTests
                     Dim cargado = Sub() Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
                     Dim usuario = Sub(id As Integer) frm.dgvAutorUsuarios.CurrentCell = frm.dgvAutorUsuarios.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("iduser").Value) = id).Cells("DataGridViewTextBoxColumn2")
                     Dim proceso = Function(ident As Integer) frm.dgvAutorProcesos.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("cIdent").Value) = ident)
+                    Dim marca = Sub(ident As Integer)   ' el clic en la casilla: la celda se vuelve actual y cambia su marca
+                                    frm.dgvAutorProcesos.CurrentCell = proceso(ident).Cells("autoproces")
+                                    Llama(frm.dgvAutorProcesos, "OnCellContentClick", New DataGridViewCellEventArgs(frm.dgvAutorProcesos.CurrentCell.ColumnIndex, frm.dgvAutorProcesos.CurrentCell.RowIndex))
+                                End Sub
                     cargado()
                     Assert.Equal("Proceso Terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
                     usuario(9611)
-                    proceso(91).Cells("autoproces").Value = True
-                    proceso(93).Cells("autoproces").Value = True
-                    proceso(24).Cells("autoproces").Value = True
-                    frm.dgvAutorProcesos.CurrentCell = proceso(92).Cells("descrip")
+                    marca(91) : marca(93) : marca(24)
+                    usuario(9612)
+                    marca(91)
                     Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
                     cargado()
                     validarTrasGuardar.Add(estado())
@@ -117,7 +121,7 @@ Public Class ConfiguracionTests
                 End Sub)
             Assert.True(Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.M41003.Enabled)
             OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-            Assert.Equal(1024 + 4096 + 2, CInt(Sql("SELECT autoproces FROM tbl00001tk WHERE iduser = 9611").Rows(0)(0)))
+            Assert.Equal({1024 + 4096 + 2, 1024}, Sql("SELECT autoproces FROM tbl00001tk WHERE iduser IN (9611, 9612) ORDER BY iduser").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
             ' Valores Boolean: con texto ("True") la casilla se pinta sin marca.
             Assert.Equal(New Object() {True, False, True}, marcas.ToArray())
             Assert.Equal({"91:1,92:0,93:1", "91:1,92:0,93:1"}, validarTrasGuardar.ToArray())
@@ -125,7 +129,7 @@ Public Class ConfiguracionTests
         Finally
             Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 1
             OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-            Sql("DELETE FROM tbl00001tk WHERE iduser = 9611")
+            Sql("DELETE FROM tbl00001tk WHERE iduser IN (9611, 9612)")
             OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
             Sql("UPDATE tblconfiguraciontk SET valor = @p0 WHERE ctipodoc = 110 AND ident = 24", valor24)
             Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 110 AND ident IN (91, 92, 93)")

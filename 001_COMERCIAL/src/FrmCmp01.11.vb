@@ -68,7 +68,7 @@ Partial Public Class FrmCmp01
 
                 'si esta en la columna cantidad
                 If columna = Ccantidad.Index Then
-                    DgvCompras(Cprecio.Index, DgvCompras.CurrentRow.Index - 1).Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                    If DgvCompras.CurrentRow.Index > 0 Then DgvCompras(Cprecio.Index, DgvCompras.CurrentRow.Index - 1).Style.Alignment = DataGridViewContentAlignment.MiddleRight
                     DgvCompras(Cprecio.Index, DgvCompras.CurrentRow.Index).Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 End If
 

@@ -328,7 +328,7 @@ Public Class FrmUti03
             fechaFin = dtpFechaFin.Value
 
             dtTabla = ICLSDevuelveDts.DevuelveDTS("M10.CIDMOVIMIENTO", "admDocumentos M08 inner join admMovimientos M10 on M08.CIDDOCUMENTO=M10.CIDDOCUMENTO inner join seguimiento SE on M08.CFOLIO=SE.cfolio",
-                                     "where M08.CIDDOCUMENTODE=2 and SE.tipodoc='P' and estado=22 and M08.CFECHA>= '" & fechaIni.ToString("yyyy-dd-MM") & "' and M08.CFECHA<='" & fechaFin.ToString("yyyy-dd-MM") & "'", 0).Tables(0)
+                                     "where M08.CIDDOCUMENTODE=2 and SE.tipodoc='P' and estado=22 and M08.CFECHA>= '" & fechaIni.ToString("yyyyMMdd") & "' and M08.CFECHA<='" & fechaFin.ToString("yyyyMMdd") & "'", 0).Tables(0)
 
         ElseIf rdbSeleccion.Checked = True Then
             Dim cadFolios As String = Nothing

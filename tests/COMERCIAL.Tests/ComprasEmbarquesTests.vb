@@ -236,7 +236,8 @@ Public Class ComprasEmbarquesTests
     ' (producto de la búsqueda, cantidad con decimales tecleada tras Tab; el precio escrito, o el de lista del proveedor,
     ' 45.19, con sus 2 decimales) dan el total de productos; el Iva tecleado suma las dos partidas en el
     ' subtotal; importes y total van en los decimales del precio, el total a la vista junto a su
-    ' etiqueta; Tab sin celda actual (Mono, desde la última celda) no avisa nada; Guardar la deja en
+    ' etiqueta; Tab del almacén a la cantidad de la primera partida (ya con la segunda) y Tab sin celda
+    ' actual (Mono, desde la última celda) no avisan nada; Guardar la deja en
     ' el sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar la
     ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total.
     <Fact>
@@ -264,7 +265,7 @@ Public Class ComprasEmbarquesTests
                     CType(Campo(frm, "TxtCodigo"), TextBox).Text = "PRV9341"
                     Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
                     Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text.Trim)
-                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "10.5", .Precio = "12.3"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = ""}}
+                    For Each p In {New With {.Codigo = "MP001", .Cantidad = "1", .Precio = "12.3"}, New With {.Codigo = "MP002", .Cantidad = "4", .Precio = ""}}
                         If compras.Item(0, compras.RowCount - 1).Value IsNot Nothing Then compras.Rows.Add()
                         Dim fila As Integer = compras.RowCount - 1
                         compras.CurrentCell = compras.Item(0, fila)
@@ -275,6 +276,9 @@ Public Class ComprasEmbarquesTests
                         If p.Precio <> "" Then escribe("Cprecio", fila, p.Precio)
                     Next
                     Assert.Equal("45.19", compras.Item("Cprecio", 1).Value)
+                    compras.CurrentCell = compras.Item("Ccantidad", 0)   ' Tab desde el almacén de la primera partida
+                    Llama(frm, "DgvCompras_KeyUp", compras, New KeyEventArgs(Keys.Tab))
+                    escribe("Ccantidad", 0, "10.5")
                     escribe("CIva", 1, "16")
                     compras.CurrentCell = Nothing
                     Llama(frm, "DgvCompras_KeyUp", compras, New KeyEventArgs(Keys.Tab))

@@ -214,10 +214,15 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' Por selección, el pedido elegido; por fecha (09/03–15/03), el del 13/03 y no el del 25/03.
     <Fact>
     Public Sub ValidacionQuitaLaMarcaDePendienteDelPedidoElegido()
         AbreEmpresaDemo()
         SiembraPedido(9310, 1, 20)
+        For Each p In {New With {.Folio = 9311, .Dia = 13}, New With {.Folio = 9312, .Dia = 25}}
+            SiembraPedido(p.Folio, 1, 22)
+            Sql("UPDATE admDocumentos SET CFECHA=@p1 WHERE CIDDOCUMENTO=@p0", p.Folio, New Date(2030, 3, p.Dia))
+        Next
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
         Dim frm As New FrmUti03
@@ -230,12 +235,18 @@ Public Class VentasLiberacionTests
         fuente.CurrentCell = fila.Cells(0)
         Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
         Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+        CType(Campo(frm, "rdbFecha"), RadioButton).Checked = True
+        CType(Campo(frm, "dtpFechaIni"), DateTimePicker).Value = New Date(2030, 3, 9)
+        CType(Campo(frm, "dtpFechaFin"), DateTimePicker).Value = New Date(2030, 3, 15)
+        Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
         Pausa(1)
         t.Stop()
-        Assert.Equal({"El proceso terminó de forma satisfactoria"}, avisos.ToArray())
-        Assert.Equal(0, CInt(Sql("SELECT CIMPORTEEXTRA1 FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9310).Rows(0)(0)))
+        Assert.Equal({"El proceso terminó de forma satisfactoria", "El proceso terminó de forma satisfactoria"}, avisos.ToArray())
+        Assert.Equal({0, 0, 1}, {9310, 9311, 9312}.Select(Function(f) CInt(Sql("SELECT CIMPORTEEXTRA1 FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", f).Rows(0)(0))).ToArray())
         frm.Close()
-        BorraPedido(9310)
+        For Each f In {9310, 9311, 9312}
+            BorraPedido(f)
+        Next
     End Sub
 
     ' Desde el menú (Cerrar Pedidos): de dos pedidos abiertos con planeación se cierra el 9320; su planeación

@@ -50,7 +50,7 @@ Public Class FrmEmb03
     Private Sub txtIdTrans_LostFocus(sender As Object, e As EventArgs) Handles txtIdTrans.LostFocus
         Try
             If txtIdTrans.Text <> "" And operacion = "alta" Then
-                If ICLSdevuelveDts.DevuelveBand("unidad", "cat_unidades", "WHERE Unidad=" & txtIdTrans.Text) = True Then
+                If ICLSdevuelveDts.DevuelveBand("unidad", "cat_unidades", "WHERE Unidad=" & txtIdTrans.Text) = VERDADERO Then
                     ICLSLlenaControl.Mensaje(LblInfo, picMsg, "El registro ya existe", 3)
                     picMsg.Focus()
                 End If

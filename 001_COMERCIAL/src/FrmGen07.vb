@@ -209,7 +209,7 @@ Public Class FrmGen07
         End If
 
         If (txtClave.Text <> dgvUsuarios.Item("cClave2", dgvUsuarios.CurrentRow.Index).Value.ToString.Trim = True) AndAlso (txtClave.Text <> "") Then
-          If ICLSdevuelveDts.DevuelveBand("clave", "tbl00001tk", "WHERE clave='" & Funciones_Globales.ValidarSQL(txtClave.Text) & "'") = True Then
+          If ICLSdevuelveDts.DevuelveBand("clave", "tbl00001tk", "WHERE clave='" & Funciones_Globales.ValidarSQL(txtClave.Text) & "'") = VERDADERO Then
             MsgBox("La clave que desea cambiar ya se encuentra dada de alta, favor de poner otra clave", MsgBoxStyle.Exclamation)
             Exit Sub
           End If

@@ -44,6 +44,11 @@ Public Class ComprasEmbarquesTests
                     Llama(frm, "txtNocircula_KeyPress", dia, tecla)
                     Assert.True(tecla.Handled)    ' un segundo dígito no
                     Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "txtIdTrans"), TextBox).Text = "9131"   ' ya existe
+                    Llama(frm, "txtIdTrans_LostFocus", frm, EventArgs.Empty)
+                    Assert.Equal("El registro ya existe", CType(Campo(frm, "LblInfo"), Label).Text)
+                    Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)   ' sale sin nada pendiente
                 End Sub)
             Assert.Empty(avisos)
             Dim dt As DataTable = Sql("SELECT Nombre, Placas, Nocircula, Estado FROM cat_unidades WHERE Unidad=@p0", 9131)

@@ -178,40 +178,45 @@ Public Class ConfiguracionTests
         Assert.True(CBool(dt.Rows(0)("seguridad")))
     End Sub
 
-    ' FrmGen07: un clic en el renglón del usuario llena sus datos; Guardar los cambia y Eliminar (Sí) lo borra.
+    ' FrmGen07: un clic en el renglón del usuario llena sus datos; Guardar rechaza la clave de otro usuario,
+    ' guarda los cambios con una libre, y Eliminar (Sí) lo borra.
     <Fact>
     Public Sub UsuarioDeFrmGen07SeEditaYSeElimina()
         AbreEmpresaDemo()
         OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
-        Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRE")
-        ' Con iduser propio: en la ruta SQL la forma no deja borrar al usuario 3.
-        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, email) VALUES (9601, 'RUIZ', '', 'LUIS', @p0, 1, 1, 'l@x.mx')" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF", "USRE")
+        Sql("DELETE FROM tbl00001tk WHERE clave IN (@p0, @p1, @p2)", "USRD", "USRE", "USRF")
+        ' Con iduser propio: en la ruta SQL la forma no deja borrar al usuario 3. ANA tiene la clave USRF.
+        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, email) VALUES (9601, 'RUIZ', '', 'LUIS', @p0, 1, 1, 'l@x.mx'), (9602, 'PAZ', '', 'ANA', @p1, 1, 0, '')" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF", "USRD", "USRF")
         Dim avisos As New List(Of String)
         Dim t = CierraAvisos(avisos)
         Dim frm As New FrmGen07
         Try
             Llama(frm, "FrmUsuarios_Load", frm, EventArgs.Empty)
             Dim grid = CType(Campo(frm, "dgvUsuarios"), DataGridView)
-            Dim renglon = Function() grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("cClave2").Value).Trim = "USRE").Cells(0)
-            grid.CurrentCell = renglon()
+            Dim renglon = Function(clave As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("cClave2").Value).Trim = clave).Cells(0)
+            grid.CurrentCell = renglon("USRD")
             Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
             Assert.Equal("LUIS", CType(Campo(frm, "txtNombre"), TextBox).Text)
             Assert.True(CType(Campo(frm, "chkSSL"), CheckBox).Checked)
             CType(Campo(frm, "txtMaterno"), TextBox).Text = "SOTO"
+            CType(Campo(frm, "txtClave"), TextBox).Text = "USRF"   ' la de ANA: no se guarda
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Assert.Equal(1, Sql("SELECT iduser FROM tbl00001tk WHERE clave = @p0", "USRF").Rows.Count)
+            CType(Campo(frm, "txtClave"), TextBox).Text = "USRE"   ' libre: se guarda
             Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
             Assert.Equal("SOTO", Sql("SELECT materno FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0).ToString.Trim)
             Assert.True(CBool(Sql("SELECT seguridad FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0)))
-            grid.CurrentCell = renglon()
+            grid.CurrentCell = renglon("USRE")
             Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
             Dim si = Comun.ContestaSi(avisos)
             Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
             si.Stop()
             Assert.Equal(0, Sql("SELECT clave FROM tbl00001tk WHERE clave = @p0", "USRE").Rows.Count)
-            Assert.Equal({"¿Deseas eliminar el registro seleccionado?"}, avisos.ToArray())
+            Assert.Equal({"La clave que desea cambiar ya se encuentra dada de alta, favor de poner otra clave", "¿Deseas eliminar el registro seleccionado?"}, avisos.ToArray())
         Finally
             t.Stop()
             frm.Hide()
-            Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRE")
+            Sql("DELETE FROM tbl00001tk WHERE clave IN (@p0, @p1, @p2)", "USRD", "USRE", "USRF")
             OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         End Try
     End Sub

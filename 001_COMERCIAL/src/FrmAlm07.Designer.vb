@@ -687,7 +687,7 @@ Partial Class FrmAlm07
         ' dtpFechaF
         ' 
         dtpFechaF.Format = DateTimePickerFormat.[Short]
-        dtpFechaF.Location = New Point(211, 10)
+        dtpFechaF.Location = New Point(211, 56)
         dtpFechaF.Name = "dtpFechaF"
         dtpFechaF.Size = New Size(86, 21)
         dtpFechaF.TabIndex = 1
@@ -695,7 +695,7 @@ Partial Class FrmAlm07
         ' dtpFechaI
         ' 
         dtpFechaI.Format = DateTimePickerFormat.[Short]
-        dtpFechaI.Location = New Point(211, 56)
+        dtpFechaI.Location = New Point(211, 10)
         dtpFechaI.Name = "dtpFechaI"
         dtpFechaI.Size = New Size(86, 21)
         dtpFechaI.TabIndex = 0

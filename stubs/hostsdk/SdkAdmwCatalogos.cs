@@ -89,7 +89,8 @@ namespace HostSdk
                     { "CIDCAPA", idCapa }, { "CIDPRODUCTO", m[2] }, { "CIDALMACEN", m[3] }, { "CFECHA", m[4] },
                     { "CNUMEROLOTE", Texto(aNumeroLote) }, { "CPEDIMENTO", Texto(aPedimento) }, { "CADUANA", Texto(aAgencia) },
                     { "CFECHAPEDIMENTO", FechaOpcional(aFechaPedimento) }, { "CFECHAFABRICACION", FechaOpcional(aFechaFabricacion) },
-                    { "CFECHACADUCIDAD", FechaOpcional(aFechaCaducidad) }, { "CEXISTENCIA", aUnidades }, { "CCOSTO", m[5] }
+                    { "CFECHACADUCIDAD", FechaOpcional(aFechaCaducidad) }, { "CEXISTENCIA", aUnidades }, { "CCOSTO", m[5] },
+                    { "CTIPOCAPA", Texto(aNumeroLote) != "" ? 3 : Texto(aPedimento) != "" ? 2 : 0 }
                 });
                 Inserta("admMovimientosCapas", new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase)
                 { { "CIDMOVIMIENTO", aIdMovimiento }, { "CIDCAPA", idCapa }, { "CFECHA", m[4] }, { "CUNIDADES", aUnidades } });

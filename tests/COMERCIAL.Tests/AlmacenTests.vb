@@ -733,6 +733,16 @@ Public Class AlmacenTests
                 EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
                     Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
                     Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
+                    ' Rango por Fecha, tecleado como dicen las etiquetas (cada fecha es la que está junto a la suya y la
+                    ' inicial va primero al tabular): la orden 9471, del 01/12/2026, cae entre el 30/11 y el 01/12.
+                    Dim junto = Function(etiqueta As Label) etiqueta.Parent.Controls.OfType(Of DateTimePicker).OrderBy(Function(p) Math.Abs(p.Top - etiqueta.Top)).First()
+                    Assert.True(junto(frm.Label20).TabIndex < junto(frm.Label21).TabIndex)
+                    frm.rdbFecha.PerformClick()
+                    junto(frm.Label20).Value = New Date(2026, 11, 30)
+                    junto(frm.Label21).Value = New Date(2026, 12, 1)
+                    Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
+                    Assert.Equal(2, frm.dgvMateriaPrima.RowCount)
+                    frm.rdbLibre.PerformClick()
                     Dim fuente As DataGridView = frm.dgvFuente
                     fuente.CurrentCell = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9471->OP").Cells(0)
                     Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
@@ -755,9 +765,10 @@ Public Class AlmacenTests
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
                                "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY P.CCODIGOPRODUCTO", ultimo)
                 Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
-                ' El movimiento de MP002 toma las unidades de su lote devuelto (LT9471-D), que sube a 3.
+                ' El movimiento de MP002 toma las unidades de su lote devuelto (LT9471-D), que sube a 3 y es un lote
+                ' (CTIPOCAPA 3), el tipo por el que lo ofrecen los paneles de lotes (Distribución ->>Salidas).
                 Assert.Equal({"1|MP001|1|4", "1|MP002|1|3"}, movs.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
-                Assert.Equal(3D, CDec(Sql("SELECT CEXISTENCIA FROM admCapasProducto WHERE CNUMEROLOTE='LT9471-D'")(0)(0)))
+                Assert.Equal({3D, 3D}, Sql("SELECT CEXISTENCIA, CTIPOCAPA FROM admCapasProducto WHERE CNUMEROLOTE='LT9471-D'").Rows(0).ItemArray.Select(Function(v) CDec(v)).ToArray)
                 ' actualizaPlaneacion resta lo devuelto de la salida de cada materia prima.
                 Dim plan = Sql("SELECT CAST(salida_act AS int) FROM planea_produccion WHERE orden=9471 AND seccion=3 ORDER BY codigo")
                 Assert.Equal({6, 7}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)

@@ -113,17 +113,19 @@ Public Class FrmIng03
                         ultimo2 = iclsdevuelveDts.DevuelveValor("V_inef", "moldes INNER JOIN procesos ON moldes.proceso = procesos.clave", "WHERE Cve_molde='" & Texto(Me.DgvMoldes.Item(0, Me.DgvMoldes.CurrentRow.Index).Value) & "'", "S").Trim()
                         ' Machine rows are filtered by the id_molde read above, not by the text
                         ' key, so the value goes unquoted.
-                        Dim tablaAux = iclsdevuelveDts.DevuelveDTS("idprodu01,ciclo,P_hora", "moldes_maquina", "WHERE Cve_molde=" & id_proce_moldeo, 0).Tables(0)
+                        Dim tablaAux = iclsdevuelveDts.DevuelveDTS("idprodu01,ciclo,P_hora,cve_maq,lote", "moldes_maquina", "WHERE Cve_molde=" & id_proce_moldeo, 0).Tables(0)
                         For i = 0 To tablaAux.Rows.Count - 1
                             ' Rows whose ciclo is 0 are skipped, so there is no division by zero
                             ' and their P_hora keeps its old value.
                             If tablaAux(i)(1) <> 0 Then
                                 idproduciclo = tablaAux(i)(0)
-                                ' Each machine row's hourly output is (V_inef / ciclo) * N_cav.
+                                ' A seconds row's hourly output is (V_inef / ciclo) * N_cav.
                                 ' For example, V_inef 3600, ciclo 30 and N_cav 4 give 3600 / 30 *
-                                ' 4 = 480.
+                                ' 4 = 480. A batch row (lote > 0, ciclo in hours) gets Ciclos'
+                                ' V_inef * lote / (ciclo * 3600). Each row is written by its own key.
                                 hrs_ciclo = (ultimo2 / tablaAux(i)(1)) * ultimo1
-                                iclsManttoTablas.operacion("UPDATE moldes_maquina SET P_hora=" & hrs_ciclo & " WHERE idprodu01=" & idproduciclo)
+                                If tablaAux(i)(4) > 0 Then hrs_ciclo = ultimo2 * tablaAux(i)(4) / (tablaAux(i)(1) * 3600)
+                                ClsFuncionesTK.ConsultaParametros("UPDATE moldes_maquina SET P_hora=@p0 WHERE idprodu01=@p1 AND cve_molde=@p2 AND cve_maq=@p3", hrs_ciclo, idproduciclo, CInt(id_proce_moldeo), tablaAux(i)(3))
                             End If
                         Next
                     End If

@@ -814,7 +814,8 @@ Public Class IngenieriaTests
         Assert.Contains("P9611", claves)
     End Sub
 
-    ' Operación OP9615 con el estado y la propiedad que haya (o los que siembra la prueba de alta).
+    ' Operación OP9615 con el estado y la propiedad que haya (o los que siembra la prueba de alta); su
+    ' producto 9615 tiene un ciclo en segundos y uno batch de OP9615 y uno de otra operación.
     <Fact>
     Public Sub OperacionElegidaSeModificaConSuEstadoYSeElimina()
         AbreEmpresaDemo()
@@ -826,6 +827,9 @@ Public Class IngenieriaTests
         Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P96', 'PROCESO 96', 3600, 0, 0, 0, 0, 0, 0, 1)")
         Sql("DELETE FROM moldes WHERE cve_molde = @p0", "OP9615")
         Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, tcambiom, codigo_m, estado, proceso, observacio, propiedad, integrador) VALUES ('OP9615', 'OPERACION 9615', 2, 0, 'OPE-OPE-961-50', @p0, 'P96', '', @p1, 0)", estado, propiedad)
+        Dim idMolde As Integer = CInt(Sql("SELECT id_molde FROM moldes WHERE cve_molde = @p0", "OP9615").Rows(0)(0))
+        Sql("DELETE FROM moldes_maquina WHERE idprodu01 = 9615")
+        Sql("INSERT INTO moldes_maquina VALUES (9615, @p0, 'MQ9615S', 1, 30, 1, 0, 1, 0, 1), (9615, @p0, 'MQ9615B', 1, 2, 1, 0, 2, 500, 1), (9615, 0, 'MQ9615O', 1, 10, 77, 0, 1, 0, 1)", idMolde)
         Dim frm As New FrmIng03
         Dim avisos As New List(Of String)
         Dim rejilla As DataGridView = CType(Campo(frm, "DgvMoldes"), DataGridView)
@@ -841,6 +845,8 @@ Public Class IngenieriaTests
         End Using
         frm.Hide()
         Dim quedan As Integer = Sql("SELECT cve_molde FROM moldes WHERE cve_molde = @p0", "OP9615").Rows.Count
+        Dim ciclos As DataTable = Sql("SELECT cve_maq, p_hora FROM moldes_maquina WHERE idprodu01 = 9615 ORDER BY cve_maq")
+        Sql("DELETE FROM moldes_maquina WHERE idprodu01 = 9615")
         Sql("DELETE FROM moldes WHERE cve_molde = @p0", "OP9615")
         BorraSiembra()
         Assert.Equal({"Desea eliminar la celda seleccionada"}, avisos.ToArray)
@@ -848,6 +854,8 @@ Public Class IngenieriaTests
         Assert.Equal(estado, CDec(dt.Rows(0)("estado")))
         Assert.Equal(propiedad, CDec(dt.Rows(0)("propiedad")))
         Assert.Equal(0, quedan)
+        ' Segundos: 3600 / 30 * 2 = 240; batch: 3600 * 500 / (2 * 3600) = 250; la otra operación queda.
+        Assert.Equal({"MQ9615B=250", "MQ9615O=77", "MQ9615S=240"}, ciclos.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim & "=" & CDec(r(1)).ToString("0.##")).ToArray)
     End Sub
 
     <Fact>

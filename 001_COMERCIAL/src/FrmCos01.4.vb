@@ -102,8 +102,8 @@ Partial Public Class FrmCos01
             End If
             dtEstruc = IClsFuncionesTK.EstructuraProducto(idProd, CDbl(txtCantidad.Text), por, iIdMolde)
             ' Return codes are 0 when the grids are filled, 1 when the structure has no rows and 2
-            ' when Costos reports 1. Any exception shows its message and returns the code set so
-            ' far.
+            ' when Costos stops (any result but 3). Any exception shows its message and returns the
+            ' code set so far.
             llenarGrids = 0
             If dtEstruc.Rows.Count = 0 Then
                 llenarGrids = 1
@@ -116,9 +116,9 @@ Partial Public Class FrmCos01
 
                 Dim i As Integer = 0
                 DataGridView1.DataSource = dtEstruc
-                ' A result of 1 from Costos stops before any cost grid is bound.
+                ' Costos returns 3 when it completes; a stop (0) ends here before any cost grid is bound.
                 If IClsFuncionesTK.Costos(dtEstruc, dtProducto, dtcomponet, dtMatPrim, dtEmpaque, CInt(txtDecimal.Text), FormatDateTime(dtpFecha.Value, DateFormat.ShortDate), rdbCostoAdmin.Checked, rdbEstructura.Checked, CDbl(txtPorVariable.Text),
-               TabPage1.Text, sFechaCorte, sOrdProdG, CDbl(txtCantidad.Text)) = 1 Then
+               TabPage1.Text, sFechaCorte, sOrdProdG, CDbl(txtCantidad.Text)) <> 3 Then
                     llenarGrids = 2
                     Exit Function
                 End If

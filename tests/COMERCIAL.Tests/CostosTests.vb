@@ -413,12 +413,13 @@ Public Class CostosTests
     ' sus entradas ("…->OP"), dos componentes más con estructura y en su plan las dos materias primas,
     ' Calcular deja un libro con una hoja por orden; en la de 9748E01 la resina es 0.5 x 30.25 + 5 % (15.88,
     ' a 2 decimales), cada materia con su último costo (4.25 y 10.4) y el total del factor abarca los dos
-    ' renglones de materia prima.
+    ' renglones de materia prima. 9746E01, sin entradas, se detiene: sola con un corte anterior a su inicio
+    ' no queda en pantalla ni se exporta, y en el rango no tiene hoja.
     <Fact>
     Public Sub SimuladorCalculaYExportaUnRangoDeOrdenes()
         AbreEmpresaDemo()
         Dim borra As Action = Sub()
-                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9744, 9748); DELETE FROM planea_produccion WHERE orden IN (9744, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9748, 9749); DELETE FROM admCostosHistoricos WHERE CIDCOSTOH IN (9745, 9747)")
+                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9744, 9746, 9748); DELETE FROM planea_produccion WHERE orden IN (9744, 9746, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9748, 9749); DELETE FROM admCostosHistoricos WHERE CIDCOSTOH IN (9745, 9747)")
                                   BorraEstructura()
                               End Sub
         borra()
@@ -427,8 +428,8 @@ Public Class CostosTests
         SiembraProducto(9749, "SE9749", "LINER 9749")
         Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, comp_mt, unidad, cantidad, proceso, n_optimo, lineas, rh, peso_u, peso_c, rango) VALUES ('E9744', 'SE9748', 'SE9748', 9748, 0, 2, '1', 1, 'P9744', 1, 0, 0, 1, 1, 0), ('E9744', 'SE9749', 'SE9749', 9749, 0, 2, '1', 1, 'P9744', 1, 0, 0, 1, 1, 0), ('0', 'E9748', 'SE9748', 9748, 9744, 1, '1', 1, 'P9744', 1, 1, 1, 1, 1, 0), ('0', 'E9749', 'SE9749', 9749, 9744, 1, '1', 1, 'P9744', 1, 1, 1, 1, 1, 0)")
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, ent_prod, mrp, cidmovim01, serie, finicial, ffinal, cancel_vir, bcierrecos, molde) VALUES " &
-            "(9744, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 60.5, 'P9744', 45.75, 45.75, 0, 0, '', '2030/01/02', '2030/01/04', 0, 0, '9744'), (9748, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 30.25, 'P9744', 20.5, 20.5, 0, 0, '', '2030/01/03', '2030/01/05', 0, 0, '9744')")
-        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CCANCELADO, CUNIDADESPENDIENTES) VALUES (9744, 2, 9744, 0, 60.5), (9748, 2, 9748, 0, 30.25)")
+            "(9744, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 60.5, 'P9744', 45.75, 45.75, 0, 0, '', '2030/01/02', '2030/01/04', 0, 0, '9744'), (9748, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 30.25, 'P9744', 20.5, 20.5, 0, 0, '', '2030/01/03', '2030/01/05', 0, 0, '9744'), (9746, 'E01', 'OP', '', '0', 'E9744', 'PT9744', 9744, 9744, 1, '1', 1, 10, 'P9744', 0, 0, 0, 0, '', '2030/01/03', '2030/01/05', 0, 0, '9744')")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CCANCELADO, CUNIDADESPENDIENTES) VALUES (9744, 2, 9744, 0, 60.5), (9746, 2, 9746, 0, 10), (9748, 2, 9748, 0, 30.25)")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CTEXTOEXTRA1) VALUES (9744, 9744, 32, 9744, 45.75, '9744E01->OP'), (9745, 9744, 32, 9748, 1, '9744E01->OP'), (9746, 9744, 32, 9749, 1, '9744E01->OP'), (9747, 9744, 32, 9744, 20.5, '9748E01->OP'), (9748, 9744, 32, 9748, 1, '9748E01->OP'), (9749, 9744, 32, 9749, 1, '9748E01->OP')")
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, seccion, unidad, sufijo, cantidad, proceso, salida_act, cancel_vir, bcierrecos) VALUES " &
             "(9744, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 30.25, 'P9744', 22.875, 0, 0), (9744, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 12.1, 'P9744', 9.15, 0, 0), " &
@@ -438,13 +439,18 @@ Public Class CostosTests
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         EnLaOpcion(Of FrmCos01)("M60001", avisos, Sub(frm)
             frm.TabCostos.SelectedIndex = 1
+            frm.CmbOrdPro.SelectedIndex = frm.CmbOrdPro.FindStringExact("9746E01")
+            frm.dtpFechaCorte.Value = New Date(2030, 1, 1)
+            frm.TsbCalcular.PerformClick()
+            Assert.Equal(0, frm.DgvComponentes.Rows.Count)
+            frm.tsbExporta.PerformClick()
             frm.CmbOrdPro.SelectedIndex = frm.CmbOrdPro.FindStringExact("9744E01")
             frm.ChkRango.Checked = True
             frm.CmbOrd2.SelectedIndex = frm.CmbOrd2.FindStringExact("9748E01")
             frm.TsbCalcular.PerformClick()
         End Sub)
         borra()
-        Assert.Empty(avisos)
+        Assert.Equal({"La fecha de inicio de produccion es mayor a la fecha de corte", "No se ha cargado ningún producto para calcular", "No se han registrado movimientos de este componete--> PRODUCTO COSTEADO"}, avisos)
         Using xl As New ClosedXML.Excel.XLWorkbook(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Single(Function(f) Not antes.Contains(f)))
             Assert.Equal({"9748E01", "9744E01"}, xl.Worksheets.Select(Function(h) h.Name).ToArray())
             Dim hoja = xl.Worksheet("9748E01")

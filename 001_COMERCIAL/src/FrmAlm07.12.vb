@@ -125,12 +125,13 @@ Partial Public Class FrmAlm07
         Try
             Me.pnlMovCapas.Visible = False
             Me.PnlRango.Enabled = True
-            For i As Integer = 0 To dgvCapas.Rows.Count - 2 Step 1
-                cancelaCapas(dgvCapas.Item(9, i).Value)
+            For i As Integer = 0 To dgvCapas.Rows.Count - 1 Step 1
+                cancelaCapas(dgvCapas.Item(5, i).Value)
             Next
             dgvMateriaPrima.Rows(iRenEnter).Selected = True
             dgvMateriaPrima.CurrentCell = dgvMateriaPrima.Item(4, iRenEnter)
-            dgvMateriaPrima.Item(27, iRenEnter).Value = FormatNumber(0, iDecimalesUnidades)
+            dgvMateriaPrima.Item(4, iRenEnter).Value = FormatNumber(0, iDecimalesUnidades)
+            dgvMateriaPrima.RefreshEdit()
             dgvMateriaPrima.EndEdit()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

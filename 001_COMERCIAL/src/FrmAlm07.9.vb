@@ -48,7 +48,7 @@ Partial Public Class FrmAlm07
                     If stipo = "LOTES" Then
                         ' Movements are matched to a planning folio when CTEXTOEXTRA1 equals the
                         ' key built above, so both sides must format the key identically.
-                        dtMovimientosCapas = iclsDevuelveDts.DevuelveDTS("distinct m.CIDMOVIMIENTO AS CIDMOVIMIENTO, " +
+                        dtMovimientosCapas.Merge(iclsDevuelveDts.DevuelveDTS("distinct m.CIDMOVIMIENTO AS CIDMOVIMIENTO, " +
                                                     "cp.CNUMEROLOTE AS CNUMEROLOTE, " +
                                                     "cp.CCOSTO as COSTO_LOTE, " +
                                                     "cp.CFECHAFABRICACION AS CFECHAFABRICACION, " +
@@ -62,12 +62,12 @@ Partial Public Class FrmAlm07
                                                     "inner join admMovimientosCapas mc on m.CIDMOVIMIENTO = mc.CIDMOVIMIENTO " +
                                                     "inner join admCapasProducto cp on mc.CIDCAPA = cp.CIDCAPA",
                                                     "where m.CIDDOCUMENTODE = 33 and m.CTEXTOEXTRA1 = '" + Replace(dtFolios.Rows(i)(0).ToString.Trim, "'", "''") + "' " +
-                                                    "and m.CIDPRODUCTO = " + iProducto + " and cp.CTIPOCAPA = 3 order by m.CIDMOVIMIENTO asc", 0).Tables(0)
+                                                    "and m.CIDPRODUCTO = " + iProducto + " and cp.CTIPOCAPA = 3 order by m.CIDMOVIMIENTO asc", 0).Tables(0))
                     Else
                         ' CPEDIMENTO and CFECHAPEDIMENTO are aliased to the lot column names so
                         ' the grid fill below reads the same fields in both branches. ADUANA takes
                         ' the place of the expiry date.
-                        dtMovimientosCapas = iclsDevuelveDts.DevuelveDTS("distinct m.CIDMOVIMIENTO AS CIDMOVIMIENTO, " +
+                        dtMovimientosCapas.Merge(iclsDevuelveDts.DevuelveDTS("distinct m.CIDMOVIMIENTO AS CIDMOVIMIENTO, " +
                                                     "cp.CPEDIMENTO AS CNUMEROLOTE, " +
                                                     "cp.CCOSTO as COSTO_LOTE, " +
                                                     "cp.CFECHAPEDIMENTO AS CFECHAFABRICACION, " +
@@ -81,7 +81,7 @@ Partial Public Class FrmAlm07
                                                     "inner join admMovimientosCapas mc on m.CIDMOVIMIENTO = mc.CIDMOVIMIENTO " +
                                                     "inner join admCapasProducto cp on mc.CIDCAPA = cp.CIDCAPA",
                                                     "where m.CIDDOCUMENTODE = 33 and m.CTEXTOEXTRA1 = '" + Replace(dtFolios.Rows(i)(0).ToString.Trim, "'", "''") + "' " +
-                                                    "and m.CIDPRODUCTO = " + iProducto + " and cp.CTIPOCAPA = 2 order by m.CIDMOVIMIENTO asc").Tables(0)
+                                                    "and m.CIDPRODUCTO = " + iProducto + " and cp.CTIPOCAPA = 2 order by m.CIDMOVIMIENTO asc").Tables(0))
                     End If
                 End If
             Next

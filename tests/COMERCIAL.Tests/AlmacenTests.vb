@@ -704,25 +704,28 @@ Public Class AlmacenTests
     End Sub
 
     ' Trabajo: FrmAlm07 Entradas por devolución. La orden 9471 (OP registrada en transacciodocto)
-    ' consumió 10 de cada materia prima (MP002 por lotes, del lote LT9471); se buscan sus órdenes, se
-    ' elige la 9471, se analiza, se devuelven 4 de MP001 y, en el panel de lotes, 3 de MP002, y Guardar
-    ' asienta la entrada del concepto 1, que Modificación seguimiento abre.
+    ' consumió 10 de cada materia prima (MP002 por lotes, del lote LT9471) y la 9474, 5 de MP002 del lote
+    ' LT9474; se buscan sus órdenes, se eligen las dos, se analiza, se devuelven 4 de MP001 y, en el panel
+    ' de lotes, que lista los lotes de las dos, 3 de MP002 del lote LT9471 (repartidos entre las órdenes), y
+    ' Guardar asienta la entrada del concepto 1, que Modificación seguimiento abre.
     <Fact>
     Public Sub EntradaPorDevolucionRegresaLaMateriaPrimaAlAlmacen()
         AbreEmpresaDemo()
-        Sql("DELETE FROM planea_produccion WHERE orden=9471")
-        For Each renglon In {New Object() {"0", "PT001", 1, 1, 0}, New Object() {"PT001", "MP001", 2, 3, 10}, New Object() {"PT001", "MP002", 3, 3, 10}}
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9471, 9474)")
+        For Each renglon In {New Object() {"0", "PT001", 1, 1, 0, 9471}, New Object() {"PT001", "MP001", 2, 3, 10, 9471}, New Object() {"PT001", "MP002", 3, 3, 10, 9471}, New Object() {"0", "PT001", 1, 1, 0, 9474}, New Object() {"PT001", "MP002", 3, 3, 5, 9474}}
             Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
-                "VALUES (9471, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', 10, 10, @p1, 0, 1, @p4, 0, 0, 0, 1)", renglon)
+                "VALUES (@p5, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', 10, 10, @p1, 0, 1, @p4, 0, 0, 0, 1)", renglon)
         Next
         Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=17 WHERE CIDPRODUCTO=3")
-        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE) VALUES (9471, 33)")
-        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1) VALUES (9471, 9471, 33, 3, 1, 10, '9471->OP')")
-        Sql("INSERT INTO admCapasProducto (CIDCAPA, CIDPRODUCTO, CIDALMACEN, CTIPOCAPA, CNUMEROLOTE, CFECHA, CFECHAFABRICACION, CFECHACADUCIDAD) VALUES (9471, 3, 1, 3, 'LT9471', '20260101', '20260101', '20301231')")
-        Sql("INSERT INTO admMovimientosCapas (CIDMOVIMIENTO, CIDCAPA, CFECHA, CUNIDADES) VALUES (9471, 9471, '20260101', 10)")
-        Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
-        Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9471, '', '01/12/2026', 'OP')")
+        For Each orden In {New Object() {9471, 10, "9471->OP", "LT9471"}, New Object() {9474, 5, "9474->OP", "LT9474"}}
+            Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE) VALUES (@p0, 33)", orden)
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1) VALUES (@p0, @p0, 33, 3, 1, @p1, @p2)", orden)
+            Sql("INSERT INTO admCapasProducto (CIDCAPA, CIDPRODUCTO, CIDALMACEN, CTIPOCAPA, CNUMEROLOTE, CFECHA, CFECHAFABRICACION, CFECHACADUCIDAD) VALUES (@p0, 3, 1, 3, @p3, '20260101', '20260101', '20301231')", orden)
+            Sql("INSERT INTO admMovimientosCapas (CIDMOVIMIENTO, CIDCAPA, CFECHA, CUNIDADES) VALUES (@p0, @p0, '20260101', @p1)", orden)
+            Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', @p0, '', '01/12/2026', 'OP')", orden)
+        Next
+        Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(CIDDOCUMENTO), 0) FROM admDocumentos")(0)(0))
         Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
         Dim avisos As New List(Of String)
         ' Los renglones de las dos materias primas no tienen un orden fijo: cada uno se busca por su código.
@@ -731,36 +734,57 @@ Public Class AlmacenTests
             EnCulturaMx(Sub()
                 ' Como el usuario: la opción M40010 del menú principal abre la forma.
                 EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
+                    ' Buscar, las dos órdenes a la lista y Actualizar.
+                    Dim elige = Sub()
+                                    Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
+                                    For Each orden In {"9471->OP", "9474->OP"}
+                                        frm.dgvFuente.CurrentCell = frm.dgvFuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = orden).Cells(0)
+                                        Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                                    Next
+                                    Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
+                                End Sub
                     Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
-                    Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
-                    Dim fuente As DataGridView = frm.dgvFuente
-                    fuente.CurrentCell = fuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9471->OP").Cells(0)
-                    Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
-                    Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
+                    elige()
                     Assert.True(frm.dgvMateriaPrima.RowCount = 2, String.Join(" | ", avisos))
                     ' Las dos cantidades capturadas (4 de MP001 y 3 de MP002) pasan a la distribución; la de
-                    ' MP002 abre el panel de lotes, que lista el lote que salió a la orden.
+                    ' MP002 abre el panel de lotes, que lista los lotes que salieron a las dos órdenes.
                     fila(frm.dgvMateriaPrima, "codigoMP", "MP001").Cells("cantidadMP").Value = "4"
                     frm.dgvMateriaPrima.CurrentCell = fila(frm.dgvMateriaPrima, "codigoMP", "MP002").Cells("cantidadMP")
                     frm.dgvMateriaPrima.BeginEdit(False)
-                    frm.dgvCapas.Rows(0).Cells(4).Value = "3"
+                    Assert.Equal({"LT9471", "LT9474"}, frm.dgvCapas.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(l) l).ToArray)
+                    fila(frm.dgvCapas, "C01", "LT9471").Cells(4).Value = "3"
                     Llama(frm, "tsbAceptaLote_Click", frm, EventArgs.Empty)
                     Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
-                    Assert.True(frm.dgvDistribucion.RowCount = 2, frm.dgvDistribucion.RowCount & ": " & String.Join(" | ", avisos))
+                    Assert.True(frm.dgvDistribucion.RowCount = 3, frm.dgvDistribucion.RowCount & ": " & String.Join(" | ", avisos))
                     Assert.Equal(4D, CDec(fila(frm.dgvDistribucion, "codigoProMP", "MP001").Cells("cantidadProMP").Value))
                     frm.txtCodConcep.Text = "1"
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Assert.Equal(0, frm.dgvDistribucion.RowCount)
+                    ' Otra devolución: con 2 de LT9471 aceptados, el panel de MP002 se abre otra vez y Cancelar lo cierra
+                    ' sin aviso y deja a MP002 fuera de la entrada: la distribución sólo lleva MP001.
+                    avisos.Clear()
+                    elige()
+                    fila(frm.dgvMateriaPrima, "codigoMP", "MP001").Cells("cantidadMP").Value = "1"
+                    For Each boton In {"tsbAceptaLote_Click", "tsbCancelaLote_Click"}
+                        frm.dgvMateriaPrima.EndEdit()
+                        frm.dgvMateriaPrima.CurrentCell = fila(frm.dgvMateriaPrima, "codigoMP", "MP002").Cells("cantidadMP")
+                        frm.dgvMateriaPrima.BeginEdit(False)
+                        fila(frm.dgvCapas, "C01", "LT9471").Cells(4).Value = "2"
+                        Llama(frm, boton, frm, EventArgs.Empty)
+                    Next
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvDistribucion.RowCount = 1 AndAlso avisos.Count = 0 AndAlso Not frm.pnlMovCapas.Visible, frm.dgvDistribucion.RowCount & ": " & String.Join(" | ", avisos))
                 End Sub)
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &
-                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY P.CCODIGOPRODUCTO", ultimo)
-                Assert.True(movs.Rows.Count = 2, String.Join(" | ", avisos))
-                ' El movimiento de MP002 toma las unidades de su lote devuelto (LT9471-D), que sube a 3.
-                Assert.Equal({"1|MP001|1|4", "1|MP002|1|3"}, movs.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
-                Assert.Equal(3D, CDec(Sql("SELECT CEXISTENCIA FROM admCapasProducto WHERE CNUMEROLOTE='LT9471-D'")(0)(0)))
+                               "INNER JOIN admProductos P ON M.CIDPRODUCTO=P.CIDPRODUCTO WHERE D.CIDDOCUMENTO > @p0 ORDER BY P.CCODIGOPRODUCTO, M.CUNIDADES", ultimo)
+                Assert.True(movs.Rows.Count = 3, String.Join(" | ", avisos))
+                ' Los movimientos de MP002 (2 a la 9471 y 1 a la 9474, por su salida) toman las unidades de su lote
+                ' devuelto (LT9471-D), que suma 3.
+                Assert.Equal({"1|MP001|1|4", "1|MP002|1|1", "1|MP002|1|2"}, movs.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray)
+                Assert.Equal(3D, CDec(Sql("SELECT SUM(CEXISTENCIA) FROM admCapasProducto WHERE CNUMEROLOTE='LT9471-D'")(0)(0)))
                 ' actualizaPlaneacion resta lo devuelto de la salida de cada materia prima.
-                Dim plan = Sql("SELECT CAST(salida_act AS int) FROM planea_produccion WHERE orden=9471 AND seccion=3 ORDER BY codigo")
-                Assert.Equal({6, 7}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)
+                Dim plan = Sql("SELECT CAST(salida_act AS int) FROM planea_produccion WHERE orden IN (9471, 9474) AND seccion=3 ORDER BY orden, codigo")
+                Assert.Equal({6, 8, 4}, plan.Rows.Cast(Of DataRow).Select(Function(f) CInt(f(0))).ToArray)
                 Dim tran = Sql("SELECT D.tipomov, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0 ORDER BY M.codprod", transaccion)
                 Assert.Equal("Entrada|MP001", String.Join("|", tran.Rows(0).ItemArray.Select(Function(v) CStr(v).Trim)))
                 ' Modificación seguimiento › Registro de Entrada <<Insumos>>: el Tipo (F3) lista las entradas de la lista
@@ -770,7 +794,7 @@ Public Class AlmacenTests
                 avisos.Clear()
                 ' Cada renglón lleva su renglón del plan (0-<ident>), así que Aceptar cambia lo devuelto de MP001.
                 AbreEnModificacionSeguimiento(2, "1", ultimo, avisos, Sub(frm)
-                    Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
+                    Assert.True(frm.DgvMovAlmacen.RowCount = 3, String.Join(" | ", avisos))
                     fila(frm.DgvMovAlmacen, "codigo", "MP001").Cells("cant").Value = "4.25"
                     Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
                     Assert.True(frm.LblInfo.Text = "la operación se realizó de forma exitosa", frm.LblInfo.Text & " | " & String.Join(" | ", avisos))
@@ -783,12 +807,12 @@ Public Class AlmacenTests
             Sql("DELETE FROM tblconceptostk WHERE ident=9471 AND ctipodoc=1000")
             Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", transaccion)
             Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
-            Sql("DELETE FROM admMovimientosCapas WHERE CIDCAPA IN (SELECT CIDCAPA FROM admCapasProducto WHERE CNUMEROLOTE LIKE 'LT9471%')")
-            Sql("DELETE FROM admCapasProducto WHERE CNUMEROLOTE LIKE 'LT9471%'")
+            Sql("DELETE FROM admMovimientosCapas WHERE CIDCAPA IN (SELECT CIDCAPA FROM admCapasProducto WHERE CNUMEROLOTE LIKE 'LT9471%' OR CNUMEROLOTE LIKE 'LT9474%')")
+            Sql("DELETE FROM admCapasProducto WHERE CNUMEROLOTE LIKE 'LT9471%' OR CNUMEROLOTE LIKE 'LT9474%'")
             Sql("UPDATE admProductos SET CCONTROLEXISTENCIA=1 WHERE CIDPRODUCTO=3")
-            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0 OR CIDDOCUMENTO=9471", ultimo)
-            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0 OR CIDDOCUMENTO=9471", ultimo)
-            Sql("DELETE FROM planea_produccion WHERE orden=9471")
+            Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO > @p0 OR CIDDOCUMENTO IN (9471, 9474)", ultimo)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO > @p0 OR CIDDOCUMENTO IN (9471, 9474)", ultimo)
+            Sql("DELETE FROM planea_produccion WHERE orden IN (9471, 9474)")
         End Try
     End Sub
 

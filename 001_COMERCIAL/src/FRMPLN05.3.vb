@@ -145,15 +145,20 @@ Partial Public Class FRMPLN05
     Public Sub getPedidoAgrupado(folioPedido)
         limpiapantalla()
 
-        isNewPedido = True
+        Me.folioPedido = folioPedido
         isEdited = True
-        ' A copy is used so the added Agregar column does not change dttDatos. DefaultValue True
-        ' starts every row as selected.
+        ' A copy is used so the added Agregar column does not change dttDatos. Only the lines of
+        ' this grouping start as selected.
         dttTodosPedidos = dttDatos.Copy()
 
         Dim nuevaColumna As New DataColumn("Agregar", GetType(Boolean))
-        nuevaColumna.DefaultValue = True
+        nuevaColumna.DefaultValue = False
         dttTodosPedidos.Columns.Add(nuevaColumna)
+        For Each fila As DataRow In dttTodosPedidos.Rows
+            fila("Agregar") = dttBusqueda.Select("Orden=" & folioPedido & " AND MOVIMIENTO=" & fila("MOVIMIENTO").ToString).Any()
+        Next
+        getPedidosAgrupados()
+        dgvComponentes.Rows.Clear()
 
         toolStripSeparatorOpciones.Visible = False
         tsbCancelar.Visible = False
@@ -173,6 +178,7 @@ Partial Public Class FRMPLN05
                 If detalle.Field(Of String)("Padre").Trim <> "0" Then
                     dgvDetalles.Rows.Add(detalle.Field(Of String)("codigo").Trim, detalle.Field(Of String)("cnombrep01").Trim, detalle.Field(Of Date)("fechaEntrega").ToString("yyyy-MM-dd"), detalle.Field(Of Decimal)("totalprod"), True)
                     dgvDetalles.Rows(dgvDetalles.RowCount - 1).Cells("Agregar").ReadOnly = False
+                    dgvDetalles.Rows(dgvDetalles.RowCount - 1).Tag = detalle("MOVIMIENTO")
                 End If
             Next
         Next

@@ -44,6 +44,7 @@ Partial Public Class FRMPLN05
         Try
             Select Case Operacion
                 Case e_Guarda
+                    If isEdited Then ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET movdestino=0 WHERE movdestino=@p0", Val(grupoGuardar))
                     For Each movimiento As Decimal In movimientosGuardar
                         ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET movdestino=@p0, cfechaex01=@p1 WHERE cidmovim01=@p2 AND movdestino=0", Val(grupoGuardar), dtpFechaEnt.Value.Date, movimiento)
                     Next
@@ -62,7 +63,7 @@ Partial Public Class FRMPLN05
                                                        "ORDER BY M8.CFOLIO", TipoConexion.Local).Tables(0)
             End If
             'ordenes de produccion ya agrupadas (movdestino = orden agrupada)
-            dttBusqueda = ICLSdevuelveDTS.DevuelveDTS("movdestino Orden, folio Folio, ident Ident, codigo, cnombrep01, totalprod, proceso Proceso, padre Padre, cfechaex01 fechaEntrega",
+            dttBusqueda = ICLSdevuelveDTS.DevuelveDTS("movdestino Orden, folio Folio, ident Ident, codigo, cnombrep01, totalprod, proceso Proceso, padre Padre, cfechaex01 fechaEntrega, cidmovim01 MOVIMIENTO",
                                                       "planea_produccion", "WHERE movdestino<>0", TipoConexion.Local).Tables(0)
             dttProductosAgrupados = ICLSdevuelveDTS.DevuelveDTS("DISTINCT movdestino orden", "planea_produccion", "WHERE movdestino<>0", TipoConexion.Local).Tables(0)
         Catch ex As Exception

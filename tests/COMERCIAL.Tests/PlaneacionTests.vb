@@ -315,7 +315,7 @@ Public Class PlaneacionTests
     ' seguimiento por partida, como los deja Liberación: cada partida sale una vez, una fila agrupada de 7
     ' con su componente; PT001 lleva en cada pedido su hijo MP002 (sección 2, sufijo 2, como los escribe la explosión),
     ' que sale en los componentes con 0.5 por pieza; Aceptar los agrupa en la orden 9628 (movdestino de sus renglones del plan)
-    ' con su fecha de entrega; el cuadro Orden, delante de su borde, la vuelve a abrir.
+    ' con su fecha de entrega; el cuadro Orden, delante de su borde, la vuelve a abrir, y Editar saca de ella una partida.
     <Fact>
     Public Sub AgrupacionDeDosPedidosDelMismoProductoSeGuarda()
         AbreEmpresaDemo()
@@ -364,8 +364,21 @@ Public Class PlaneacionTests
             Assert.Empty(avisos)
             Assert.Equal(New Date(2030, 1, 15), CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value.Date)
             Assert.Equal(6, componentes.Rows.Count)
+            ' Editar: sus partidas empiezan marcadas; desmarcar la de 9629 (su MP002 de 2) la saca, y Guardar deja las
+            ' demás en 9628 con la nueva fecha y libera la quitada.
+            Llama(frm, "tsbEditar_Click", frm, EventArgs.Empty)
+            Assert.Equal(2, agrupado.Rows.Count)
+            Dim quitada As Integer = detalles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDec(r.Cells(3).Value) = 2D).Index
+            detalles.Rows(quitada).Cells("Agregar").Value = False
+            Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, quitada))
+            Assert.Equal({"MP001 9628, 9629", "PT001 9628"}, agrupado.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value & " " & r.Cells(0).Value).OrderBy(Function(c) c).ToArray)
+            CType(Campo(frm, "dtpFechaEnt"), DateTimePicker).Value = New Date(2030, 1, 20)
+            Llama(frm, "tsbAceptar_Click", frm, EventArgs.Empty)
+            Espera(Function() Not bw.IsBusy AndAlso agrupado.Rows.Count = 0)
+            Assert.Empty(avisos)
         End Using
-        Assert.Equal(6, CInt(Sql("SELECT COUNT(*) FROM planea_produccion WHERE orden IN (9628, 9629) AND movdestino=9628")(0)(0)))
+        Assert.Equal({"9628 MP001 9628", "9628 MP002 9628", "9628 PT001 9628", "9629 MP001 9628", "9629 MP002 0", "9629 PT001 0"},
+                     Sql("SELECT orden, codigo, movdestino FROM planea_produccion WHERE orden IN (9628, 9629) AND (movdestino=0 OR cfechaex01=@p0) ORDER BY orden, codigo", New Date(2030, 1, 20)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2)).ToArray)
         BorraPedidos()
     End Sub
 

@@ -10,7 +10,7 @@ Partial Public Class ClsFuncionesTK
         Dim dCantModi As Double
         Dim dCant As Double
         Dim BanExiste As Byte
-        Dim IIN As Integer
+        Dim IIN As Double
         Dim I As Integer
         Dim sRazonSocial As String
         Dim SLoteSql As String

@@ -539,7 +539,7 @@ Public Class PlaneacionTests
         AbreEmpresaDemo()
         BorraLotes()
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CFOLIO, CFECHA, CRAZONSOCIAL, CCANCELADO) VALUES (9660, 32, 1, 9660, @p0, 'ENTRADA LOTES', 0)", New Date(2030, 1, 10))
-        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES, CIDALMACEN, CAFECTAEXISTENCIA, CTEXTOEXTRA2, CMOVTOOCULTO) VALUES (9660, 9660, 1, 12, 1, 1, '9660Q01->OP', 0), (9661, 9660, 1, 8, 1, 1, '9660-2', 0)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES, CIDALMACEN, CAFECTAEXISTENCIA, CTEXTOEXTRA2, CMOVTOOCULTO) VALUES (9660, 9660, 1, 12, 1, 1, '9660Q01->OP', 0), (9661, 9660, 1, 8, 1, 1, '9660-2', 0), (9662, 9660, 1, 0.3, 1, 1, '9660-3', 0)")
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmGen03
             frm.Show()
@@ -548,9 +548,10 @@ Public Class PlaneacionTests
             CType(Campo(frm, "txtCodigoP"), TextBox).Text = "PT001"
             Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count > 0)
-            ' Los dos lotes son movimientos del mismo documento (la consulta ordena por documento): se comparan ordenados.
-            Assert.Equal({"9660-2", "9660Q01->OP"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).OrderBy(Function(l) l).ToArray)
-            Assert.Equal("20.000", CType(Campo(frm, "txtELote"), TextBox).Text)
+            ' Los tres lotes son movimientos del mismo documento (la consulta ordena por documento): se comparan ordenados.
+            ' con "Lotes <= 0" sin marcar, el lote de 0.3 unidades sigue en la lista y en el total
+            Assert.Equal({"9660-2", "9660-3", "9660Q01->OP"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("gdrLote").Value)).OrderBy(Function(l) l).ToArray)
+            Assert.Equal("20.300", CType(Campo(frm, "txtELote"), TextBox).Text)
             CType(Campo(frm, "txtLote"), TextBox).Text = "9660-2"
             Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count = 1)
@@ -561,7 +562,7 @@ Public Class PlaneacionTests
     End Sub
 
     Private Shared Sub BorraLotes()
-        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9660, 9661)")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9660, 9661, 9662)")
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=9660")
     End Sub
 

@@ -102,13 +102,12 @@ Partial Public Class FrmCmp01
                 oDocumento.aGasto3 = 0
                 oLlaveDocto.aFolio = Folio
                 ' This must run before fAltaDocumento and every fAltaMovimiento so they are added
-                ' with a zero tax rate. The parameter is set back to iva only after the header
-                ' update below, so any failing step leaves it at 0.
+                ' with a zero tax rate. The parameter is set back to ivaEmpresa after the header
+                ' update below, or in the Catch when a step throws; a failing SDK step leaves it at 0.
                 IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=0")
                 rCode = SDK_ADMW.fAltaDocumento(Numero, oDocumento)
             Else
-                ' Same zeroing for the adm tables. It is restored to iva at the end of the success
-                ' path.
+                ' Same zeroing for the adm tables, set back the same way.
                 IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=0")
                 Dim codser As String = Txtserie.Text
                 oDocumento.aCodConcepto = sCodifica
@@ -197,10 +196,15 @@ Partial Public Class FrmCmp01
                                 Dim dato As String = fechaexp.ToString("MM/dd/yyyy")
                                 rCode = SDK_ADMW.fSetDatoMovimiento(CampoFecha, dato)
                                 rCode = SDK_ADMW.fGuardaMovimiento()
-                                ' The custom format turns "{^" and "}" into literal text, giving a
-                                ' strict date literal. "/" is replaced by the current culture's
-                                ' date separator.
-                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & Folio & "," & icontms & "," & fechaexp.ToString("{^yyyy/MM/dd}") & ",0," & dfecha.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
+                                ' On the AdminPAQ path the custom format turns "{^" and "}" into
+                                ' literal text, giving a strict xBase date literal; the SQL path
+                                ' quotes the dates and writes 0, as gravarMov does. "/" is replaced
+                                ' by the current culture's date separator.
+                                If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & Folio & "," & icontms & "," & fechaexp.ToString("{^yyyy/MM/dd}") & ",0," & dfecha.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
+                                Else
+                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & Folio & "," & icontms & ",'" & fechaexp.ToString("yyyy/MM/dd") & "',0,'" & dfecha.ToString("yyyy/MM/dd") & "',0,0)")
+                                End If
                             End If
 
                             ' Drops the last character of the first discount cell, so "15%"
@@ -280,11 +284,11 @@ Partial Public Class FrmCmp01
 
                     Dim accn2 As Boolean = (OdbConnection.sTipoSistema = "AdminPAQ")
                     If accn2 = True Then
-                        ' Puts the tax rate zeroed before the document back to the iva held by the
-                        ' form.
-                        IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & iva)
+                        ' Puts the tax rate zeroed before the document back to the host's rate read
+                        ' at load (iva holds the last line's rate by now).
+                        IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & ivaEmpresa)
                     Else
-                        IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & iva)
+                        IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & ivaEmpresa)
 
                     End If
 
@@ -307,7 +311,11 @@ Partial Public Class FrmCmp01
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & ivaEmpresa)
+            Else
+                IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & ivaEmpresa)
+            End If
 
         End Try
     End Sub

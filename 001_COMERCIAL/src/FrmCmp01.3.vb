@@ -37,6 +37,7 @@ Partial Public Class FrmCmp01
             Else
                 iva = ICLSdevuelveDts.DevuelveValor("CIMPUESTO1", "admParametros", "", "S")
             End If
+            ivaEmpresa = iva
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 Dim dtConceptos As DataTable = ICLSdevuelveDts.DevuelveDTS("Ccodigoc01,Cnombrec01", "mgw10006", "WHERE ciddocum01=17", 13).Tables(0)

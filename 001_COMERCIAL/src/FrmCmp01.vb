@@ -79,6 +79,8 @@ Partial Public Class FrmCmp01
     Private idMoned2, idMoned1, idcliente As Integer
     Private listaPre As Boolean
     Private iva As Double
+    ' The host's tax rate as read at load; gravar zeroes it while saving and puts this back.
+    Private ivaEmpresa As Double
     Private textGrid As String
     ''' <summary>
     ''' With no As clause this field is typed Object, so member access on it is resolved at run time

@@ -231,6 +231,7 @@ Public Class ComprasEmbarquesTests
     End Sub
 
     Private Shared Sub BorraOrdenManual()
+        Sql("DELETE FROM fecha_cliente WHERE Cidmovim01 IN (SELECT CIDMOVIMIENTO FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341))")
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341)")
         Sql("DELETE FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341")
         Sql("DELETE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=9341")
@@ -244,14 +245,15 @@ Public Class ComprasEmbarquesTests
     ' etiqueta; Tab del almacén a la cantidad de la primera partida (ya con la segunda) y Tab sin celda
     ' actual (Mono, desde la última celda) no avisan nada; Guardar la deja en
     ' el sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar la
-    ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total.
+    ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total; con otra cantidad (sus
+    ' partidas traen su fecha) Guardar la deja sin aviso y la tasa del sistema administrativo vuelve.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
         BorraOrdenManual()
         Sql("INSERT INTO admClientes (CIDCLIENTEPROVEEDOR, CCODIGOCLIENTE, CRAZONSOCIAL, CRFC, CTIPOCLIENTE, CESTATUS, CIDMONEDA, CIDMONEDA2, CDESCUENTOMOVTO) VALUES (9341,'PRV9341','FERRETERA 9341','FER010101AAA',3,1,1,1,0)")
         Sql("INSERT INTO admPreciosCompra (CIDPRODUCTO, CIDPROVEEDOR, CPRECIOCOMPRA) VALUES (3, 9341, 45.19)")
-        Dim decimales As Integer = OdbConnection.iDecimalesUnidades
+        Dim decimales As Integer = OdbConnection.iDecimalesUnidades, tasa As Object = Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0)
         OdbConnection.iDecimalesUnidades = 1
         Dim avisos As New List(Of String)
         Dim folio As String = ""
@@ -313,6 +315,12 @@ Public Class ComprasEmbarquesTests
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
                     Assert.Equal(325.91, CDbl(total.Text))
                     Assert.Equal("45.19", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP002").Cells("Cprecio").Value)
+                    ' la reabierta (sus partidas con fecha) con otra cantidad se guarda sin aviso, con sus fechas
+                    escribe("Ccantidad", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP001").Index, "7.5")
+                    Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+                    Espera(Function() Not lector.IsBusy)
+                    Assert.Equal(3, avisos.Count)
+                    Assert.StartsWith("El documento: ", avisos.Last())
                 End Sub)
             Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
             Assert.Equal(2, mov.Rows.Count)
@@ -320,7 +328,11 @@ Public Class ComprasEmbarquesTests
             Assert.Equal({12.3, 45.19}, {CDbl(mov.Rows(0)("CPRECIO")), CDbl(mov.Rows(1)("CPRECIO"))})
             Dim doc As DataRow = Sql("SELECT CIMPUESTO1, CTOTAL FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=9341 AND CFOLIO=@p0", CDbl(folio)).Rows(0)
             Assert.Equal({16.0, 325.91}, {CDbl(doc("CIMPUESTO1")), CDbl(doc("CTOTAL"))})
+            mov = Sql("SELECT M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO INNER JOIN fecha_cliente F ON F.Cidmovim01=M.CIDMOVIMIENTO WHERE D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO<>@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
+            Assert.Equal({7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
+            Assert.Equal(tasa, Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0))   ' la tasa del sistema administrativo, de vuelta
         Finally
+            Sql("UPDATE admParametros SET CIMPUESTO1=@p0", tasa)
             OdbConnection.iDecimalesUnidades = decimales
             BorraOrdenManual()
         End Try

@@ -70,13 +70,13 @@ Dim IDate As Date
     End Property
 #End Region
     ''' <summary>
-    ''' Rebinds the grid to an empty clone (same columns, no rows) only when the table has 2 or more
-    ''' rows; with 0 or 1 rows the grid is left bound. The count is held in a Short, so more than
-    ''' 32,767 rows throws OverflowException.
+    ''' Rebinds the grid to an empty clone (same columns, no rows) when the table has any rows; with
+    ''' 0 rows the grid is left bound. The count is held in a Short, so more than 32,767 rows throws
+    ''' OverflowException.
     ''' </summary>
     Public Sub LimpiaGrid(ByVal grdNombre As DataGridView, ByVal dttEnlazadoGrid As DataTable)
         Dim intResultado As Short = dttEnlazadoGrid.Rows.Count
-        If intResultado < 2 = False Then
+        If intResultado < 1 = False Then
             Dim dtt As DataTable = dttEnlazadoGrid.Clone()
             grdNombre.DataSource = dtt
         End If

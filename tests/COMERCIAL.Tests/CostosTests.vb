@@ -413,13 +413,13 @@ Public Class CostosTests
     ' sus entradas ("…->OP"), dos componentes más con estructura y en su plan las dos materias primas,
     ' Calcular deja un libro con una hoja por orden; en la de 9748E01 la resina es 0.5 x 30.25 + 5 % (15.88,
     ' a 2 decimales), cada materia con su último costo (4.25 y 10.4) y el total del factor abarca los dos
-    ' renglones de materia prima. 9746E01, sin entradas, se detiene: sola con un corte anterior a su inicio
-    ' no queda en pantalla ni se exporta, y en el rango no tiene hoja.
+    ' renglones de materia prima. 9746E01, sin entradas, se detiene: sola con un corte anterior a su inicio,
+    ' aun tras 9741E01 (un renglón en cada grid), no queda en pantalla ni se exporta, y en el rango no tiene hoja.
     <Fact>
     Public Sub SimuladorCalculaYExportaUnRangoDeOrdenes()
         AbreEmpresaDemo()
         Dim borra As Action = Sub()
-                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9744, 9746, 9748); DELETE FROM planea_produccion WHERE orden IN (9744, 9746, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9748, 9749); DELETE FROM admCostosHistoricos WHERE CIDCOSTOH IN (9745, 9747)")
+                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP', '9741E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9741, 9744, 9746, 9748); DELETE FROM planea_produccion WHERE orden IN (9741, 9744, 9746, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9741, 9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9741, 9748, 9749); DELETE FROM admCostosHistoricos WHERE CIDCOSTOH IN (9745, 9747)")
                                   BorraEstructura()
                               End Sub
         borra()
@@ -435,14 +435,23 @@ Public Class CostosTests
             "(9744, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 30.25, 'P9744', 22.875, 0, 0), (9744, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 12.1, 'P9744', 9.15, 0, 0), " &
             "(9748, 'E01', 'OP', '', 'E9744', 'MP9745', 'MP9745', 9745, 3, '1', 1, 15.125, 'P9744', 10.25, 0, 0), (9748, 'E01', 'OP', '', 'E9744', 'MP9747', 'MP9747', 9747, 3, '1', 1, 6.05, 'P9744', 4.1, 0, 0)")
         Sql("INSERT INTO admCostosHistoricos (CIDCOSTOH, CIDPRODUCTO, CIDALMACEN, CFECHACOSTOH, CULTIMOCOSTOH) VALUES (9745, 9745, 0, '2020-01-02', 4.25), (9747, 9747, 0, '2020-01-02', 10.4)")
+        SiembraProducto(9741, "PT9741", "PRODUCTO 9741")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, comp_mt, unidad, cantidad, proceso, n_optimo, lineas, rh, peso_u, peso_c, rango) VALUES ('0', 'E9741', 'PT9741', 9741, 9744, 1, '1', 1, 'P9744', 1, 1, 1, 1, 1, 0), ('E9741', 'MP9745', 'MP9745', 9745, 0, 3, '1', 0.25, 'P9744', 1, 0, 0, 0, 0, 0), ('E9741', 'EM9746', 'EM9746', 9746, 0, 6, '1', 1, 'P9744', 1, 0, 0, 0, 0, 0)")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, ent_prod, mrp, cidmovim01, serie, finicial, ffinal, cancel_vir, bcierrecos, molde) VALUES (9741, 'E01', 'OP', '', '0', 'E9741', 'PT9741', 9741, 9741, 1, '1', 1, 12.5, 'P9744', 8.25, 8.25, 0, 0, '', '2030/01/02', '2030/01/04', 0, 0, '9744')")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CCANCELADO, CUNIDADESPENDIENTES) VALUES (9741, 2, 9741, 0, 12.5); INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CTEXTOEXTRA1) VALUES (9741, 9741, 32, 9741, 8.25, '9741E01->OP')")
         Dim avisos As New List(Of String)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
+        Dim renglones = Function(frm As FrmCos01) {frm.DgvComponentes.Rows.Count, frm.dgvMateriaPrima.Rows.Count, frm.dgvEmpaque.Rows.Count}
         EnLaOpcion(Of FrmCos01)("M60001", avisos, Sub(frm)
             frm.TabCostos.SelectedIndex = 1
+            frm.CmbOrdPro.SelectedIndex = frm.CmbOrdPro.FindStringExact("9741E01")
+            frm.dtpFechaCorte.Value = New Date(2030, 1, 10)
+            frm.TsbCalcular.PerformClick()
+            Assert.Equal({1, 1, 1}, renglones(frm))
             frm.CmbOrdPro.SelectedIndex = frm.CmbOrdPro.FindStringExact("9746E01")
             frm.dtpFechaCorte.Value = New Date(2030, 1, 1)
             frm.TsbCalcular.PerformClick()
-            Assert.Equal(0, frm.DgvComponentes.Rows.Count)
+            Assert.Equal({0, 0, 0}, renglones(frm))
             frm.tsbExporta.PerformClick()
             frm.CmbOrdPro.SelectedIndex = frm.CmbOrdPro.FindStringExact("9744E01")
             frm.ChkRango.Checked = True

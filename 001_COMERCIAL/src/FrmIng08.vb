@@ -121,6 +121,7 @@ Public Class FrmIng08
                                              "CODIGOP AS codigo, NOMBREP AS mp, UENOM AS estruc, UANOM AS admin, FACTCONV AS fac, UIDESTRUC, UIDADMIN, IDENT", _
                                              "UNIDAD_CONVERSION", _
                                              "ORDER BY codigo", 1)
+            dgvConversiones.DataSource = Nothing
             bsConversiones.DataSource = ds.Tables(0)
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -396,8 +396,17 @@ Public Class IngenieriaTests
                 Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
             End Using
             Assert.Equal({"MP9600 1.25", "MP9607 0.75"}, conversiones.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigo").Value.ToString.Trim & " " & CDec(r.Cells("fac").Value).ToString("0.##")).Where(Function(c) c.StartsWith("MP96")).ToArray())
+            ' Eliminar de la última fila (MP9607): sólo la pregunta, sin aviso de error; sale de la rejilla.
+            avisos.Clear()
+            conversiones.CurrentCell = conversiones.Rows(conversiones.Rows.Count - 1).Cells("codigo")
+            Assert.Equal("MP9607", conversiones.CurrentRow.Cells("codigo").Value.ToString.Trim)
+            Using Comun.ContestaSi(avisos)
+                Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.True(avisos.Count = 1, String.Join(" | ", avisos))
+            Assert.Equal({"MP9600 1.25"}, conversiones.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("codigo").Value.ToString.Trim & " " & CDec(r.Cells("fac").Value).ToString("0.##")).Where(Function(c) c.StartsWith("MP96")).ToArray())
         End Sub)
-        Assert.True(Sql("SELECT ident FROM unidad_conversion WHERE cidprodu01 = @p0", 9602).Rows.Count = 0, String.Join(" | ", avisos))
+        Assert.True(Sql("SELECT ident FROM unidad_conversion WHERE cidprodu01 IN (9602, 9607)").Rows.Count = 0, String.Join(" | ", avisos))
         BorraSiembra()
     End Sub
 

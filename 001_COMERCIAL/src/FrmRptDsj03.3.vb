@@ -349,7 +349,7 @@ Partial Public Class FrmRptDsj03
 
             ' The last operator never meets a code change inside the loop, so its three subtotal
             ' rows are written here with the same steps as the break block.
-            If dtg.RowCount > 0 Then
+            If dt.Rows.Count > 0 Then
                 Dim xiRenglontkt As Integer = dtg.RowCount - 1
                 Dim xiUltimoRen As Integer = iAuxRen
                 iAuxRen = xiUltimoRen
@@ -425,7 +425,7 @@ Partial Public Class FrmRptDsj03
             xlsHoja = Nothing
             xlsLibro = Nothing
             xlsAplicacion = Nothing
-            If dtg.RowCount > 0 Then
+            If dt.Rows.Count > 0 Then
 
             Else
                 MsgBox("No hay elemntos que mostrar")

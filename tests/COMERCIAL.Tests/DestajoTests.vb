@@ -414,7 +414,9 @@ Public Class DestajoTests
     End Sub
 
     ' Nómina diaria (FrmRptDsj03): sin filtro de operario ni de proceso Aceptar (thrReporte, lo que
-    ' corre su hilo) avisa y no toca las rejillas. Con el operario 9853 (F3), sin detalle, termina
+    ' corre su hilo) avisa y no toca las rejillas. Con los operarios 9849 a 9850, sin capturas, da su
+    ' aviso "No hay elemntos que mostrar" y un libro sin renglones de operario (antes "Object
+    ' reference not set…" tras MINUTOS e IMPORTE). Con el operario 9853 (F3), sin detalle, termina
     ' sobre sus dos capturas de hoy como las dejan Cupón productivo y Asignación de cupones (0
     ' minutos, costo por minuto infinito): el resumen da sus renglones y el libro, las dos actividades
     ' y los tres renglones del operario. Con operario y proceso marcados también termina.
@@ -423,7 +425,7 @@ Public Class DestajoTests
         AbreEmpresaDemo()
         BorraNominaDiaria()
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9852, 'P9852', 'Costura 9852')")
-        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9853, '9853', 'Operario 9853', 9852)")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9853, '9853', 'Operario 9853', 9852), (9849, '9849', 'Operario 9849', 9852), (9850, '9850', 'Operario 9850', 9852)")
         Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9854, 'ACT9854', 'Corte 9854', 2.5, 3, 1, 9852), (9855, 'ACT9855', 'Pegado 9855', 1.75, 2, 1, 9852)")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9856, '0', 'C9856', 9856, 'A01', 'OP', '', 1)")
         Sql("INSERT INTO transacciodocto (iddocto, folio, concep, muestra) VALUES (9857, 9856, 'OP', 0)")
@@ -442,6 +444,16 @@ Public Class DestajoTests
                 avisos.Clear()
                 CType(Campo(frm, "CheckBox1"), CheckBox).Checked = True
                 CType(Campo(frm, "chkDetalle"), CheckBox).Checked = False
+                Using EligeEnBusqueda("9849", avisos)
+                    Llama(frm, "btnConcep_Click", frm, EventArgs.Empty)
+                End Using
+                Using EligeEnBusqueda("9850", avisos)
+                    Llama(frm, "btnOper2_Click", frm, EventArgs.Empty)
+                End Using
+                Llama(frm, "thrReporte")
+                Assert.Equal({"No hay elemntos que mostrar"}, avisos)
+                Assert.DoesNotContain(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)), Function(f) New ClosedXML.Excel.XLWorkbook(f).Worksheet(1).Search("MINUTOS").Any())
+                avisos.Clear()
                 Using EligeEnBusqueda("9853", avisos)
                     Llama(frm, "btnConcep_Click", frm, EventArgs.Empty)
                 End Using
@@ -472,7 +484,7 @@ Public Class DestajoTests
         Sql("DELETE FROM transacciodocto WHERE iddocto = 9857")
         Sql("DELETE FROM planea_produccion WHERE ident = 9856")
         Sql("DELETE FROM tblactividades WHERE idactivid IN (9854, 9855)")
-        Sql("DELETE FROM tbloperarios WHERE idoperario = 9853")
+        Sql("DELETE FROM tbloperarios WHERE idoperario IN (9849, 9850, 9853)")
         Sql("DELETE FROM procesos WHERE id_pross = 9852")
     End Sub
 

@@ -63,9 +63,9 @@ Partial Public Class FrmIng24
             GCampo2 = txtNombreP.Text
             GCampo3 = iIdMolde
 
-            ' Val turns non-numeric text into 0, so the WHERE clause always gets a number. Only
-            ' root rows (padre='0') are considered, and MAX picks their highest optimal quantity.
-            GCampo1 = ICLSDevuelveDts.DevuelveValor("MAX(N_optimo)", "estruc_producto", "WHERE idprodu01=" & CLng(Val(txtIdProd.Text)).ToString() & " AND padre='0'", "S").Trim
+            ' Val turns non-numeric text into 0, so the WHERE clause always gets a number. Only the
+            ' chosen structure's root row (padre='0', its mould) is read, so the chart gets its own n_optimo.
+            GCampo1 = ClsFuncionesTK.ConsultaParametros("SELECT COALESCE(MAX(N_optimo), 0) FROM estruc_producto WHERE idprodu01=@p0 AND padre='0' AND id_molde=@p1", CLng(Val(txtIdProd.Text)), iIdMolde).Rows(0)(0).ToString.Trim
 
             FrmIng14.ShowDialog()
         End If

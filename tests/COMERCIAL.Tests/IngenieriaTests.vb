@@ -419,6 +419,7 @@ Public Class IngenieriaTests
 
     ' Como el usuario: Ingeniería > Implosión lista de materiales; el producto con F3 y Excel. Sus dos
     ' componentes: MP9604 (2 por pieza, 12 en existencia) y MP9605 (1.5 por pieza, 6 en existencia).
+    ' El producto tiene otra estructura (molde 9607, n_optimo 2): se elige la del molde 9603 y Gráfico la dibuja.
     <Fact>
     Public Sub ImplosionMuestraLoRequeridoYLaExistenciaDelComponente()
         AbreEmpresaDemo()
@@ -427,7 +428,11 @@ Public Class IngenieriaTests
         Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('E9603', 'MP9605', 'MATERIA SEGUNDA', 9605, 9603, 'OPERACION', 0, 3, '1', 1.5, 'P96', 1)")
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9605, 9606)")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (9605, 9604, 1, 12, 1, 1, @p0), (9606, 9605, 1, 6, 1, 1, @p0)", Today.AddDays(-1))
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E9607', 'PT9603', 9603, 9607, 'OPERACION', 0, 1, '1', 1, 'P96', 2)")
+        Sql("DELETE FROM moldes WHERE id_molde IN (9603, 9607)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre) VALUES (9603, 'OP9603', 'OPERACION 9603'), (9607, 'OP9607', 'OPERACION 9607')")
         Dim avisos As New List(Of String)
+        Dim grafico As New List(Of String)
         Dim filas As New List(Of String())
         Dim unidades As String = Nothing
         Dim inicio As Date = Now.AddSeconds(-1)
@@ -435,10 +440,27 @@ Public Class IngenieriaTests
             Using EligeEnBusqueda("PT9603", avisos)
                 Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
             End Using
+            frm.dgvEstructura.CurrentCell = frm.dgvEstructura.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(6).Value) = 9603).Cells(1)
+            Llama(frm, "btnAceptarEstru_Click", frm, EventArgs.Empty)
             filas.AddRange(frm.tgvListaMat.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value).Trim).ToArray))
             unidades = frm.lblUnidades.Text
             Llama(frm, "tstExcel_Click", frm, EventArgs.Empty)
+            ' Gráfico abre el árbol (modal): se anota cada nodo con sus hijos y se sale.
+            Using t As New Timer With {.Interval = 300}
+                AddHandler t.Tick, Sub()
+                                       Dim g As FrmIng14 = Application.OpenForms.OfType(Of FrmIng14)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal)
+                                       If g Is Nothing Then Exit Sub
+                                       t.Stop()
+                                       For Each n As AdvancedDataGridView.TreeGridNode In g.TreeGridView1.Nodes
+                                           grafico.Add(n.Cells(0).Value & ":" & String.Join(",", n.Nodes.Select(Function(h) CStr(h.Cells(0).Value)).OrderBy(Function(c) c)))
+                                       Next
+                                       Llama(g, "tstSalir_Click", g, EventArgs.Empty)
+                                   End Sub
+                t.Start()
+                Llama(frm, "tstGrafico_Click_1", frm, EventArgs.Empty)
+            End Using
         End Sub)
+        Sql("DELETE FROM moldes WHERE id_molde IN (9603, 9607)")
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9605, 9606)")
         BorraSiembra()
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & " || " & String.Join(" / ", filas.Select(Function(f) String.Join(";", f))))
@@ -460,6 +482,8 @@ Public Class IngenieriaTests
             Assert.Equal(4D, renglon.Cell(columna("Unidades")).GetValue(Of Decimal))
             Assert.Contains(hoja.CellsUsed(), Function(c) c.GetString() = "MP9604")
         End Using
+        ' Gráfico dibuja la estructura elegida (antes "El producto no cuenta con estructura").
+        Assert.Equal({"PT9603:MP9604,MP9605"}, grafico)
     End Sub
 
 

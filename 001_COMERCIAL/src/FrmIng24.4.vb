@@ -127,8 +127,9 @@ Partial Public Class FrmIng24
         tgvListaMat.Enabled = True
 
 
-        If dgvEstructura.Rows.Count > 3 Then
-            iIdMolde = dgvEstructura.Item(6, dgvEstructura.CurrentRow.Index).Value
+        Dim filaElegida As DataGridViewRow = dgvEstructura.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Convert.ToString(r.Cells(9).Value) = "SI")
+        If filaElegida IsNot Nothing Then
+            iIdMolde = filaElegida.Cells(6).Value
         Else
             Dim lIdProd As Long = Long.Parse(txtIdProd.Text.Trim, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture)
             iIdMolde = ICLSDevuelveDts.DevuelveValor("id_molde", "estruc_producto", "where idprodu01=" & lIdProd.ToString(Globalization.CultureInfo.InvariantCulture) & " and N_optimo=1 AND padre='0'", "I ")

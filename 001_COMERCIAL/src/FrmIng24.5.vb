@@ -80,7 +80,7 @@ Partial Public Class FrmIng24
 
         ' Every row is reset before the clicked one is marked, which keeps a single "SI" row. A
         ' header click (RowIndex -1) clears all marks and selects nothing.
-        For iRe = 0 To dgvEstructura.Rows.Count - 2
+        For iRe = 0 To dgvEstructura.Rows.Count - 1
             dgvEstructura.Item(8, iRe).Value = My.Resources.nada
             dgvEstructura.Item(9, iRe).Value = "NO"
         Next iRe

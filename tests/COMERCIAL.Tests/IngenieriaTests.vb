@@ -428,7 +428,8 @@ Public Class IngenieriaTests
 
     ' Como el usuario: Ingeniería > Implosión lista de materiales; el producto con F3 y Excel. Sus dos
     ' componentes: MP9604 (2 por pieza, 12 en existencia) y MP9605 (1.5 por pieza, 6 en existencia).
-    ' El producto tiene otra estructura (molde 9607, n_optimo 2): se elige la del molde 9603 y Gráfico la dibuja.
+    ' El producto tiene otras dos estructuras: molde 9607 (n_optimo 2) y molde 9608 (óptima, MP9606 3 por
+    ' pieza). Se marcan las tres de abajo arriba (queda un solo SI), se acepta la 9603, luego la 9608 y Gráfico la dibuja.
     <Fact>
     Public Sub ImplosionMuestraLoRequeridoYLaExistenciaDelComponente()
         AbreEmpresaDemo()
@@ -437,23 +438,39 @@ Public Class IngenieriaTests
         Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('E9603', 'MP9605', 'MATERIA SEGUNDA', 9605, 9603, 'OPERACION', 0, 3, '1', 1.5, 'P96', 1)")
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9605, 9606)")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (9605, 9604, 1, 12, 1, 1, @p0), (9606, 9605, 1, 6, 1, 1, @p0)", Today.AddDays(-1))
-        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E9607', 'PT9603', 9603, 9607, 'OPERACION', 0, 1, '1', 1, 'P96', 2)")
-        Sql("DELETE FROM moldes WHERE id_molde IN (9603, 9607)")
-        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre) VALUES (9603, 'OP9603', 'OPERACION 9603'), (9607, 'OP9607', 'OPERACION 9607')")
+        SiembraProducto(9606, "MP9606", "MATERIA TERCERA")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES ('0', 'E9607', 'PT9603', 9603, 9607, 'OPERACION', 0, 1, '1', 1, 'P96', 2), " &
+            "('0', 'E9608', 'PT9603', 9603, 9608, 'OPERACION', 0, 1, '1', 1, 'P96', 1), ('E9608', 'MP9606', 'MATERIA TERCERA', 9606, 9608, 'OPERACION', 0, 3, '1', 3, 'P96', 1)")
+        Sql("DELETE FROM moldes WHERE id_molde IN (9603, 9607, 9608)")
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre) VALUES (9603, 'OP9603', 'OPERACION 9603'), (9607, 'OP9607', 'OPERACION 9607'), (9608, 'OP9608', 'OPERACION 9608')")
         Dim avisos As New List(Of String)
         Dim grafico As New List(Of String)
         Dim filas As New List(Of String())
+        Dim filas9608 As New List(Of String())
+        Dim marcas As Integer
         Dim unidades As String = Nothing
         Dim inicio As Date = Now.AddSeconds(-1)
         EnLaOpcion(Of FrmIng24)("M50017", avisos, Sub(frm)
             Using EligeEnBusqueda("PT9603", avisos)
                 Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
             End Using
-            frm.dgvEstructura.CurrentCell = frm.dgvEstructura.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(6).Value) = 9603).Cells(1)
+            Dim marca = Sub(fila As Integer)
+                            frm.dgvEstructura.CurrentCell = frm.dgvEstructura.Rows(fila).Cells(1)
+                            Llama(frm, "dgvEstructura_CellClick", frm, New DataGridViewCellEventArgs(1, fila))
+                        End Sub
+            Dim renglon As Func(Of Integer, Integer) = Function(molde) frm.dgvEstructura.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(6).Value) = molde).Index
+            For i As Integer = frm.dgvEstructura.Rows.Count - 1 To 0 Step -1
+                marca(i)
+            Next
+            marcas = frm.dgvEstructura.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(9).Value) = "SI")
+            marca(renglon(9603))
             Llama(frm, "btnAceptarEstru_Click", frm, EventArgs.Empty)
             filas.AddRange(frm.tgvListaMat.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value).Trim).ToArray))
             unidades = frm.lblUnidades.Text
             Llama(frm, "tstExcel_Click", frm, EventArgs.Empty)
+            marca(renglon(9608))
+            Llama(frm, "btnAceptarEstru_Click", frm, EventArgs.Empty)
+            filas9608.AddRange(frm.tgvListaMat.Rows.Cast(Of DataGridViewRow).Select(Function(r) {CStr(r.Cells(0).Value), CStr(r.Cells(4).Value)}))
             ' Gráfico abre el árbol (modal): se anota cada nodo con sus hijos y se sale.
             Using t As New Timer With {.Interval = 300}
                 AddHandler t.Tick, Sub()
@@ -469,11 +486,13 @@ Public Class IngenieriaTests
                 Llama(frm, "tstGrafico_Click_1", frm, EventArgs.Empty)
             End Using
         End Sub)
-        Sql("DELETE FROM moldes WHERE id_molde IN (9603, 9607)")
+        Sql("DELETE FROM moldes WHERE id_molde IN (9603, 9607, 9608)")
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9605, 9606)")
         BorraSiembra()
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & " || " & String.Join(" / ", filas.Select(Function(f) String.Join(";", f))))
         ' Raíz PT9603 y sus componentes: MP9604 alcanza para 6, MP9605 para 4; se pueden fabricar 4.
+        ' Marcadas de abajo arriba, solo la primera queda con SI (antes también la última).
+        Assert.Equal(1, marcas)
         Assert.Equal("PT9603", filas(0)(0))
         Dim componente As String() = filas.First(Function(f) f(0) = "MP9604")
         ' Sin factor de conversión la unidad va sola (antes "PZA/NULL").
@@ -491,8 +510,10 @@ Public Class IngenieriaTests
             Assert.Equal(4D, renglon.Cell(columna("Unidades")).GetValue(Of Decimal))
             Assert.Contains(hoja.CellsUsed(), Function(c) c.GetString() = "MP9604")
         End Using
-        ' Gráfico dibuja la estructura elegida (antes "El producto no cuenta con estructura").
-        Assert.Equal({"PT9603:MP9604,MP9605"}, grafico)
+        ' Aceptar explota la segunda estructura óptima elegida y Gráfico la dibuja (antes la del molde 9603).
+        Assert.Equal({"PT9603", "MP9606"}, filas9608.Select(Function(f) f(0)))
+        Assert.Equal(3D, CDec(filas9608(1)(1)))
+        Assert.Equal({"PT9603:MP9606"}, grafico)
     End Sub
 
 

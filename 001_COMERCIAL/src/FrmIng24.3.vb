@@ -31,7 +31,7 @@ Partial Public Class FrmIng24
             Dim iidProdu01 As Integer = CInt(Me.txtIdProd.Text)
             ' This is the unit of the optimal root row for the selected mould. An empty or "NULL"
             ' result means no such row exists.
-            sCadUnidad = ICLSDevuelveDts.DevuelveValor("unidad", "estruc_producto", "where idprodu01=" & iidProdu01 & " AND PADRE='0' AND N_OPTIMO=1 and id_molde=" & iIdMolde, "I")
+            sCadUnidad = ICLSDevuelveDts.DevuelveValor("unidad", "estruc_producto", "where idprodu01=" & iidProdu01 & " AND PADRE='0' AND N_OPTIMO=1 and id_molde=" & iIdMolde, "S")
 
             'VALIDA SI EXISTE LA ESTRUCTURA DEL PRODUCTO COMO OPTIMO
             If sCadUnidad = "" Or sCadUnidad = "NULL" Then

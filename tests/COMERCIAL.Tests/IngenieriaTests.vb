@@ -429,7 +429,7 @@ Public Class IngenieriaTests
     ' Como el usuario: Ingeniería > Implosión lista de materiales; el producto con F3 y Excel. Sus dos
     ' componentes: MP9604 (2 por pieza, 12 en existencia) y MP9605 (1.5 por pieza, 6 en existencia).
     ' El producto tiene otras dos estructuras: molde 9607 (n_optimo 2) y molde 9608 (óptima, MP9606 3 por
-    ' pieza). Se marcan las tres de abajo arriba (queda un solo SI), se acepta la 9603, luego la 9608 y Gráfico la dibuja.
+    ' pieza). Se marcan las tres de abajo arriba (queda un solo SI), se aceptan la 9607 (no óptima), la 9603 y la 9608, y Gráfico la dibuja.
     <Fact>
     Public Sub ImplosionMuestraLoRequeridoYLaExistenciaDelComponente()
         AbreEmpresaDemo()
@@ -448,6 +448,7 @@ Public Class IngenieriaTests
         Dim filas As New List(Of String())
         Dim filas9608 As New List(Of String())
         Dim marcas As Integer
+        Dim sinOptima As String = Nothing
         Dim unidades As String = Nothing
         Dim inicio As Date = Now.AddSeconds(-1)
         EnLaOpcion(Of FrmIng24)("M50017", avisos, Sub(frm)
@@ -463,6 +464,9 @@ Public Class IngenieriaTests
                 marca(i)
             Next
             marcas = frm.dgvEstructura.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(9).Value) = "SI")
+            marca(renglon(9607))
+            Llama(frm, "btnAceptarEstru_Click", frm, EventArgs.Empty)
+            sinOptima = frm.Mensajes.Text
             marca(renglon(9603))
             Llama(frm, "btnAceptarEstru_Click", frm, EventArgs.Empty)
             filas.AddRange(frm.tgvListaMat.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value).Trim).ToArray))
@@ -490,9 +494,11 @@ Public Class IngenieriaTests
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9605, 9606)")
         BorraSiembra()
         Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & " || " & String.Join(" / ", filas.Select(Function(f) String.Join(";", f))))
-        ' Raíz PT9603 y sus componentes: MP9604 alcanza para 6, MP9605 para 4; se pueden fabricar 4.
         ' Marcadas de abajo arriba, solo la primera queda con SI (antes también la última).
         Assert.Equal(1, marcas)
+        ' La 9607 no es óptima (antes el aviso de unidad sin factor de conversión).
+        Assert.Equal("No existe una estructura optima para este producto...", sinOptima)
+        ' Raíz PT9603 y sus componentes: MP9604 alcanza para 6, MP9605 para 4; se pueden fabricar 4.
         Assert.Equal("PT9603", filas(0)(0))
         Dim componente As String() = filas.First(Function(f) f(0) = "MP9604")
         ' Sin factor de conversión la unidad va sola (antes "PZA/NULL").

@@ -1,6 +1,7 @@
 #!/bin/bash
 # Builds the solution, starts the stand-in SQL Server (unless it runs), runs every test assembly under Mono with the
-# xunit console runner inside Xvfb, stops the stand-in it started and prints "N passed, N failed".
+# xunit console runner inside Xvfb, stops the stand-in it started and prints "N passed, N failed" and each assembly
+# whose runner crashed, hung or left no results.
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
 dotnet build COMERCIAL.slnx -c Debug -v q -nologo || exit 1
@@ -10,16 +11,25 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/${SQLSERVER_PUERTO:-1433}) 2>/dev/null; then
   trap 'bash stubs/sqlserver/stop.sh' EXIT
 fi
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
-rm -rf TestResults; mkdir -p TestResults
+rm -rf TestResults; mkdir -p TestResults; ROTOS=
 for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
-  xvfb-run -a mono "$RUNNER" "$dll" -noshadow -xml "TestResults/$(basename "$dll" .dll).xml"
+  xml=TestResults/$(basename "$dll" .dll).xml
+  # a runner has 20 minutes (COMERCIAL.Tests takes about 5), as a Mono crash report can hang: timeout ends mono (SIGTERM,
+  # SIGKILL 30 s later) and xvfb-run then stops its Xvfb. The runner's exit 1 means failed tests, counted below; a signal
+  # (exit 128+N), the timeout (124) or no results file fails the run, naming the assembly.
+  xvfb-run -a timeout -k 30 20m mono "$RUNNER" "$dll" -noshadow -xml "$xml"
+  rc=$?
+  if [ $rc -gt 1 ] || [ ! -s "$xml" ]; then
+    ROTOS+="$(basename "$dll" .dll): the test runner did not end normally (exit $rc$([ -s "$xml" ] || echo ', no results'))"$'\n'
+  fi
 done
-python3 - <<'PY'
-import glob, sys, xml.etree.ElementTree as ET
+ROTOS=$ROTOS python3 - <<'PY'
+import glob, os, sys, xml.etree.ElementTree as ET
 p = f = s = 0
 for x in glob.glob('TestResults/*.xml'):
     for a in ET.parse(x).getroot().iter('assembly'):
         p += int(a.get('passed', 0)); f += int(a.get('failed', 0)) + int(a.get('errors', 0)); s += int(a.get('skipped', 0))
 print(f'{p} passed, {f} failed, {s} skipped')
-sys.exit(1 if f or not p else 0)
+print(os.environ['ROTOS'], end='')
+sys.exit(1 if f or not p or os.environ['ROTOS'] else 0)
 PY

@@ -124,10 +124,10 @@ Partial Public Class FrmGen22
                                     calculaValor(dtPro.Rows(0).Item("Num_piezas"), dtPro.Rows(0).Item("minactiv"), CInt(dtPro.Rows(0).Item("orden")), dtPro.Rows(0).Item("Ord_prod").ToString().Trim())
                                 End If
 
-                                Dim min_ci As Double = dtPro.Rows(0).Item("min_ci")
-                                ' Orders flagged with muestra=1 raise min_ci by the percentage in
-                                ' config ident 70. For example, 12 minutes with 25 gives 15. C.I.
-                                ' coupons keep the base value.
+                                Dim min_ci As Double = dtPro.Rows(0).Item(If(dtPro.Rows(0).Item(0).ToString().Trim() = "C.I.", "min_ci", "minactiv"))
+                                ' The activity's minutes (min_ci for C.I. coupons): orders flagged with
+                                ' muestra=1 raise them by the percentage in config ident 70. For
+                                ' example, 12 minutes with 25 gives 15. C.I. coupons keep the base value.
                                 If CDbl(iCLSdevuelveDts.DevuelveValor("muestra", "transacciodocto", "where folio=" & dtPro.Rows(0).Item("orden").ToString().Trim() & " and concep='OP'", "S")) = 1 Then
                                     Dim sMuest As Double = iCLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=662 and ident=70", "S").Trim()
                                     If dtPro.Rows(0).Item(0).ToString().Trim() <> "C.I." Then
@@ -136,7 +136,7 @@ Partial Public Class FrmGen22
                                 End If
 
                                 ' Column 1 holds the barcode that buscaCodigo compares. The base
-                                ' min_ci goes in column 10 and the adjusted value near the end.
+                                ' min_ci goes in column 10 and the adjusted minutes in column 14.
                                 dgvAsignacion.Rows.Add(dtPro.Rows(0).Item("id"), txtCodPrin.Text, dtPro.Rows(0).Item(0), dtPro.Rows(0).Item("nomactiv"), dtPro.Rows(0).Item("Num_piezas"), dtPro.Rows(0).Item("Num_bulto"), Now.ToString("hh:mm:ss tt"), dtPro.Rows(0).Item("codactiv"), "0", dtPro.Rows(0).Item("Abrevia"), dtPro.Rows(0).Item("min_ci"), FormatDateTime(dtpfechaMov.Value, 2), FormatDateTime(dtpFechaLab.Value, 2), dtPro.Rows(0).Item("costactiv"), min_ci, dtPro.Rows(0).Item("orden"))
                             Else
                                 iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "El código que intenta introducir no existe!!!", 4)

@@ -134,7 +134,8 @@ Public Class DestajoTests
 
     ' Asignación de cupones desde el menú: con el operario escogido, cada código de barras tecleado
     ' (Enter) agrega su cupón, los minutos suman piezas por minutos de la actividad, un código que no
-    ' existe no se agrega, y Grabar deja los dos cupones en tblcapturaoper a nombre del operario.
+    ' existe no se agrega, y Grabar deja los dos cupones en tblcapturaoper a nombre del operario, con
+    ' los minutos de la actividad (minu_act, que leen Nómina diaria y Eficiencias; antes 0).
     <Fact>
     Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
         AbreEmpresaDemo()
@@ -171,10 +172,11 @@ Public Class DestajoTests
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                         End Sub)
                 End Sub)
-            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act FROM tblcapturaoper WHERE cupones IN (9241, 9242) ORDER BY cupones")
+            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act, minu_act FROM tblcapturaoper WHERE cupones IN (9241, 9242) ORDER BY cupones")
             Assert.Equal({9241, 9242}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
             Assert.Equal(9241, CInt(dt.Rows(0)("idoperador")))
             Assert.Equal(2.5, CDbl(dt.Rows(1)("cost_act")))
+            Assert.Equal({12.0, 12.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("minu_act"))).ToArray())
         Finally
             BorraCuponesEscaneados()
             If etiqueta Then Sql("DELETE FROM tblEtiqueta WHERE Id = 9241")
@@ -417,9 +419,9 @@ Public Class DestajoTests
     ' corre su hilo) avisa y no toca las rejillas. Con los operarios 9849 a 9850, sin capturas, da su
     ' aviso "No hay elemntos que mostrar" y un libro sin renglones de operario (antes "Object
     ' reference not set…" tras MINUTOS e IMPORTE). Con el operario 9853 (F3), sin detalle, termina
-    ' sobre sus dos capturas de hoy como las dejan Cupón productivo y Asignación de cupones (0
-    ' minutos, costo por minuto infinito): el resumen da sus renglones y el libro, las dos actividades
-    ' y los tres renglones del operario. Con operario y proceso marcados también termina.
+    ' sobre sus dos capturas de hoy como las dejan Cupón productivo y Asignación de cupones (con los
+    ' minutos de la actividad): el resumen da sus renglones y el libro, las dos actividades y los tres
+    ' renglones del operario. Con operario y proceso marcados también termina.
     <Fact>
     Public Sub NominaDiariaSinFiltroAvisaYConOperarioTermina()
         AbreEmpresaDemo()
@@ -430,7 +432,7 @@ Public Class DestajoTests
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9856, '0', 'C9856', 9856, 'A01', 'OP', '', 1)")
         Sql("INSERT INTO transacciodocto (iddocto, folio, concep, muestra) VALUES (9857, 9856, 'OP', 0)")
         Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_bulto, num_piezas, tipo_cupon, estatus, min_ci) VALUES (9858, 9856, 1, 9854, 1, 12.5, 1, 1, 0), (9859, 9856, 1, 9855, 1, 7.25, 1, 1, 0)")
-        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9858, 9858, 9853, 9854, 9858, @p0, @p0, '10:00', 0, 2.5, 0, 480, 60), (9859, 9858, 9853, 9855, 9859, @p0, @p0, '10:05', 0, 1.75, 0, 480, 60)", Today)
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9858, 9858, 9853, 9854, 9858, @p0, @p0, '10:00', 0, 2.5, 3, 480, 60), (9859, 9858, 9853, 9855, 9859, @p0, @p0, '10:05', 0, 1.75, 2, 480, 60)", Today)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
         Dim avisos As New List(Of String)
         Try

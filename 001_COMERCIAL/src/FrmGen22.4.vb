@@ -87,7 +87,7 @@ Partial Public Class FrmGen22
                 ' Shift and lunch minutes come from the first coupon row, so at least one coupon
                 ' is required. For example, 540 minus 30 gives 510.
                 txtMinJornadas.Text = FormatNumber(dtsCupones(0).Item("jornamin"), iDecimalesUnidades)
-                txtMinComida.Text = FormatNumber(dtsCupones(0).Item("min_ci"), iDecimalesUnidades)
+                txtMinComida.Text = FormatNumber(dtsCupones(0).Item("comidmin"), iDecimalesUnidades)
                 txtTotalJor.Text = FormatNumber(txtMinJornadas.Text - txtMinComida.Text)
 
                 ' The grid is cleared first so that row i matches coupon i when colouring
@@ -95,7 +95,7 @@ Partial Public Class FrmGen22
                 dgvAsignacion.Rows.Clear()
 
                 For i As Integer = 0 To dtsCupones.Rows.Count - 1
-                    dgvAsignacion.Rows.Add(dtsCupones(i).Item("cupones"), dtsCupones(i).Item("nomactiv"), dtsCupones(i).Item("fecha_crea"), dtsCupones(i).Item("Num_piezas"), dtsCupones(i).Item("Num_bulto"), dtsCupones(i).Item("Cod_barra"), "1", dtsCupones(i).Item("ord_prod"), FormatDateTime(dtsCupones(i).Item("horacap"), DateFormat.ShortTime), FormatDateTime(dtsCupones(i).Item("fechatra"), DateFormat.ShortDate), dtsCupones(i).Item("abrevia"), dtsCupones(i).Item("ID"), dtsCupones(i).Item("cancela"), dtsCupones(i).Item("orden"), dtsCupones(i).Item("idmolde"))
+                    dgvAsignacion.Rows.Add(dtsCupones(i).Item("id"), dtsCupones(i).Item("nomactiv"), dtsCupones(i).Item("fecha_crea"), dtsCupones(i).Item("Num_piezas"), dtsCupones(i).Item("Num_bulto"), dtsCupones(i).Item("Cod_barra"), "1", dtsCupones(i).Item("ord_prod"), FormatDateTime(dtsCupones(i).Item("horacap"), DateFormat.ShortTime), FormatDateTime(dtsCupones(i).Item("fechatra"), DateFormat.ShortDate), dtsCupones(i).Item("abrevia"), dtsCupones(i).Item("ID"), dtsCupones(i).Item("cancela"), dtsCupones(i).Item("orden"), dtsCupones(i).Item("idmolde"))
                     ' This adds onto whatever txtTotalMin already holds, and nothing here resets
                     ' it.
                     txtTotalMin.Text = FormatNumber(CDbl(txtTotalMin.Text) + dtsCupones(i).Item("minactiv"), DecimalesVolumen)
@@ -104,11 +104,11 @@ Partial Public Class FrmGen22
                         dgvAsignacion.Rows(i).DefaultCellStyle.BackColor = Color.RosyBrown
                     End If
 
-                    ' Coupons marked "C.I." are valued with a cost of 1 instead of cost_act.
+                    ' Coupons marked "C.I." count as one piece of their minutes; others as their pieces.
                     If dtsCupones(i).Item("Abrevia").ToString.Trim = "C.I." Then
-                        calculaValor(1, dtsCupones(i).Item("minu_act"), dtsCupones(i).Item("idmolde"), dtsCupones(i).Item("codactiv").ToString.Trim)
+                        calculaValor(1, dtsCupones(i).Item("minu_act"), dtsCupones(i).Item("orden"), dtsCupones(i).Item("codactiv").ToString.Trim)
                     Else
-                        calculaValor(dtsCupones(i).Item("cost_act"), dtsCupones(i).Item("minu_act"), dtsCupones(i).Item("idmolde"), dtsCupones(i).Item("codactiv").ToString.Trim)
+                        calculaValor(dtsCupones(i).Item("Num_piezas"), dtsCupones(i).Item("minu_act"), dtsCupones(i).Item("orden"), dtsCupones(i).Item("codactiv").ToString.Trim)
                     End If
                 Next
                 dTotalMinCup = txtTotalMin.Text
@@ -123,7 +123,7 @@ Partial Public Class FrmGen22
                     lblEstatus.Text = "Cancelado"
                 Else
 
-                    If dtsCupones(0).Item("MINACTIV") = "CERRAR" Then
+                    If dtsCupones(0).Item("idmolde") = 2 Then
                         txtCodPrin.Enabled = False
                         tsbGrabar.Enabled = True
                         lblEstatus.Text = "Cerrada"

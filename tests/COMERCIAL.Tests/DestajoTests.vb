@@ -135,7 +135,8 @@ Public Class DestajoTests
     ' Asignación de cupones desde el menú: con el operario escogido, cada código de barras tecleado
     ' (Enter) agrega su cupón, los minutos suman piezas por minutos de la actividad, un código que no
     ' existe no se agrega, y Grabar deja los dos cupones en tblcapturaoper a nombre del operario, con
-    ' los minutos de la actividad (minu_act, que leen Nómina diaria y Eficiencias; antes 0).
+    ' los minutos de la actividad (minu_act, que leen Nómina diaria y Eficiencias; antes 0); el F3
+    ' del folio la vuelve a listar.
     <Fact>
     Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
         AbreEmpresaDemo()
@@ -168,8 +169,17 @@ Public Class DestajoTests
                             Assert.Equal("El código que intenta introducir no existe!!!", CType(Campo(frm, "LblInfo"), Label).Text)
                             Assert.Equal(2, CType(Campo(frm, "dgvAsignacion"), DataGridView).Rows.Count)
                             Assert.Equal(186.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' (10 + 5.5) x 12
+                            Dim comida As String = CType(Campo(frm, "txtMinComida"), TextBox).Text
                             Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                            ' El F3 del folio vuelve a abrir la captura (antes: cod_barra ambigua).
+                            Using EligeEnBusqueda(CType(Campo(frm, "txtFolio"), TextBox).Text, avisos)
+                                Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                            End Using
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                            Assert.Equal({"924101", "924102"}, CType(Campo(frm, "dgvAsignacion"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(5).Value).Trim).OrderBy(Function(c) c).ToArray())
+                            Assert.Equal(186.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))
+                            Assert.Equal(comida, CType(Campo(frm, "txtMinComida"), TextBox).Text)
                         End Sub)
                 End Sub)
             Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act, minu_act FROM tblcapturaoper WHERE cupones IN (9241, 9242) ORDER BY cupones")

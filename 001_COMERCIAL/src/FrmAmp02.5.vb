@@ -178,7 +178,7 @@ Partial Public Class FrmAmp02
             End If
         Catch ex As Exception
             textoMSG = ex.Message
-            MessageBox.Show((ex.Message))
+            Invoke(New MethodInvoker(Sub() MessageBox.Show(ex.Message)))
         End Try
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click

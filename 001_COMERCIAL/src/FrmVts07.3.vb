@@ -207,11 +207,10 @@ Partial Public Class FrmVts07
             dtTotal = IClsDevuelveDts.DevuelveDTS("DISTINCT pedido,M2.CRAZONSOCIAL,pedido,idclien01,Crfc,CNOMBRECALLE,Ccolonia,M2.CCODIGOCLIENTE,CIDAGENTEVENTA,0 as estatus,CIDDIRECCION,doc_embarque.folio", "doc_embarque INNER JOIN mov_embarque ON doc_embarque.folio=mov_embarque.folio INNER JOIN admClientes M2 ON M2.CIDCLIENTEPROVEEDOR=mov_embarque.idclien01 LEFT JOIN admDomicilios M11 ON M2.CIDCLIENTEPROVEEDOR=M11.CIDCATALOGO", "WHERE (" & cadena & ") AND M2.cestatus =1 AND CTIPODIRECCION=0 And Smaquila=0 AND doc_embarque.estatus =1 AND movfinal=0", 0).Tables(0)
         End If
 
-        mover(1)
-
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted, bg.RunWorkerCompleted
+        mover(1)
         lblCont.Text = cont
         lblTotal.Text = dtTotal.Rows.Count
 

@@ -14,6 +14,9 @@ Module Comun
         Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Usuario = 1
         Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "1"
         Global.COMERCIAL.My.MyProject.Forms.FrmPrincipal.SNomusuario = "ADMINISTRADOR"
+        ' Como al iniciar el programa (FrmPrincipal.IniciaSesion): la licencia del módulo Funciones_Globales, una forma,
+        ' se crea en el hilo de la interfaz y no en el primer proceso en segundo plano que use el módulo.
+        Dim licencia As Object = Funciones_Globales.rush
         Call New ClsGeneraTablas().GeneraTablaComercial("adEmpresaDemo")
         OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
         ' Como al abrir la empresa: las filas pendientes de tblActualiza (permisos, configuración por omisión).

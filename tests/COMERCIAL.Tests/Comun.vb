@@ -3,6 +3,20 @@ Imports System.Reflection
 ' Lo que comparten las pruebas: abrir la empresa demo del SQL Server suplente como lo hace el inicio
 ' del programa, y llegar a los miembros privados de las formas.
 Module Comun
+    ' Un error del servidor X (BadWindow: la forma que se desecha en su HandleDestroyed destruye dos veces su
+    ' ventana al cerrar su ShowDialog) llega dentro de la siguiente llamada a libX11, que llama ahí a su
+    ' manejador. El de Mono (XplatUIX11.HandleError) escribe una traza que puede lanzar; la excepción cruza
+    ' libX11 y deja su lista de hilos en error apuntando a una pila ya libre: la siguiente llamada a X cae,
+    ' se cuelga o corrompe el montículo. Las pruebas ignoran esos errores con un manejador que no lanza.
+    Private Delegate Function ManejadorErrorX(pantalla As IntPtr, evento As IntPtr) As Integer
+    Private Declare Function XSetErrorHandler Lib "libX11" (manejador As ManejadorErrorX) As IntPtr
+    Private ReadOnly ignoraErrorX As ManejadorErrorX = Function(pantalla, evento) 0
+
+    Sub New()
+        Application.DoEvents()   ' arranca el controlador X de Mono, que pone su manejador; éste lo sustituye
+        XSetErrorHandler(ignoraErrorX)
+    End Sub
+
     Sub AbreEmpresaDemo()
         OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL"
         OdbConnection.sInstancia = InstanciaSuplente()

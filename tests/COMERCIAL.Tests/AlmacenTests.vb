@@ -924,6 +924,9 @@ Public Class AlmacenTests
                     cierraLista.Dispose()
                 Finally
                     frm.NudTiempo.Value = minutos
+                    ' La forma cerrada sigue viva (instancia por omisión) y su timer correría la revisión en su hilo
+                    ' durante las pruebas siguientes, sobre la misma conexión SQL que ellas: se detiene aquí.
+                    CType(Campo(frm, "Timer1"), Timer).Stop()
                 End Try
             End Sub)
             Assert.Equal({"MM9561|DENTRO DEL RANGO|ALMACEN GENERAL|1|100"}, lista.ToArray)

@@ -591,6 +591,8 @@ Public Class VentasLiberacionTests
         Try
             EnCulturaMx(Sub()
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
+                    ' La carga de la forma corre en su hilo sobre la misma conexión SQL: se espera antes de escribir.
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
                     Sql("INSERT INTO LISTA_v2 (CIDCLIEN01, CIDPRODU01, descuento, CARTA_A) VALUES (1, 1, 90, 1)")
                     LiberaConContrasena(frm, 9392, "tstLibera_Click", buzon)
                     Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)

@@ -588,12 +588,11 @@ Public Class VentasLiberacionTests
         Dim limite As Object = Sql("SELECT CLIMITECREDITOCLIENTE FROM admClientes WHERE CIDCLIENTEPROVEEDOR=1").Rows(0)(0)
         Sql("UPDATE admClientes SET CLIMITECREDITOCLIENTE=1000000 WHERE CIDCLIENTEPROVEEDOR=1")
         Dim avisos As New List(Of String)
+        ' Antes de abrir la forma: su carga corre en su hilo sobre la misma conexión SQL que la prueba.
+        Sql("INSERT INTO LISTA_v2 (CIDCLIEN01, CIDPRODU01, descuento, CARTA_A) VALUES (1, 1, 90, 1)")
         Try
             EnCulturaMx(Sub()
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
-                    ' La carga de la forma corre en su hilo sobre la misma conexión SQL: se espera antes de escribir.
-                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
-                    Sql("INSERT INTO LISTA_v2 (CIDCLIEN01, CIDPRODU01, descuento, CARTA_A) VALUES (1, 1, 90, 1)")
                     LiberaConContrasena(frm, 9392, "tstLibera_Click", buzon)
                     Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)
                     Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=1 AND CIDPRODU01=1")

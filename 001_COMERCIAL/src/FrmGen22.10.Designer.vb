@@ -645,6 +645,8 @@ Partial Class FrmGen22
         Me.cmbSemanas.Location = New System.Drawing.Point(238, 20)
         Me.cmbSemanas.Size = New System.Drawing.Size(210, 20)
         Me.cmbSemanas.Name = "cmbSemanas"
+        Me.cmbSemanas.DisplayMember = "semana"
+        Me.cmbSemanas.ValueMember = "id"
         Me.GroupBox3.Controls.Add(Me.cmbSemanas)
         Me.rdbFolio.Location = New System.Drawing.Point(468, 20)
         Me.rdbFolio.Name = "rdbFolio"
@@ -803,6 +805,8 @@ Partial Class FrmGen22
         Me.cmbProceso.Location = New System.Drawing.Point(8, 186)
         Me.cmbProceso.Size = New System.Drawing.Size(225, 20)
         Me.cmbProceso.Name = "cmbProceso"
+        Me.cmbProceso.DisplayMember = "nombre"
+        Me.cmbProceso.ValueMember = "clave"
         Me.grbEncabezado.Controls.Add(Me.cmbProceso)
         Me.Button2.Location = New System.Drawing.Point(253, 186)
         Me.Button2.Size = New System.Drawing.Size(40, 22)
@@ -849,6 +853,8 @@ Partial Class FrmGen22
         Me.cmbActividad.Location = New System.Drawing.Point(498, 242)
         Me.cmbActividad.Size = New System.Drawing.Size(225, 20)
         Me.cmbActividad.Name = "cmbActividad"
+        Me.cmbActividad.DisplayMember = "nomactiv"
+        Me.cmbActividad.ValueMember = "idactivid"
         Me.grbEncabezado.Controls.Add(Me.cmbActividad)
         Me.Label10.Location = New System.Drawing.Point(743, 242)
         Me.Label10.AutoSize = True

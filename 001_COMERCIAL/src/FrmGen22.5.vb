@@ -55,8 +55,9 @@ Partial Public Class FrmGen22
         ' blocks the date. Both sides are compared as dd/MM/yyyy.
         If iCLSdevuelveDts.DevuelveValor("estado", "tblcalendario", "where CONVERT(date,diafin,103)>=CONVERT (date, '" & dFecha.ToString("dd/MM/yyyy") & "',103) and convert(date,diaini,103) <= CONVERT(date,'" & dFecha.ToString("dd/MM/yyyy") & "',103)", "S").Trim = "F" Then
             MsgBox("Esta fecha se encuentra en periodo de semana cerrada, Favor de abrir la semana para poder utilizar esta fecha")
-            ' Assigning Value can raise this handler again with today's date.
-            dtpFechaLab.Value = Now()
+            ' Assigning Value raises this handler again with today's date; a second Today changes
+            ' nothing, so a closed current week warns twice and stops.
+            dtpFechaLab.Value = Today
             Exit Sub
         End If
 

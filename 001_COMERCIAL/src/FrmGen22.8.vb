@@ -197,9 +197,9 @@ Partial Public Class FrmGen22
         Dim iResp As Integer
         If Me.txtPwd.Text > "" Then
             iResp = Me.iCLSLlenaControl.AutorizaProceso(Me.txtPwd.Text, PROCESO_CIERRE)
-            ' From AutorizaProceso, 20 means authorized and 30 means the user lacks the privilege.
+            ' From AutorizaProceso, 0 means authorized and 1 means the user lacks the privilege.
             ' Any other value is treated as a wrong password.
-            If iResp = 20 Then
+            If iResp = 0 Then
                 If Me.rdbSemana.Checked Then
                     Dim dfechaini, dfechafin As Date
                     ' The text from the calendar turns into a Date by implicit conversion, which
@@ -229,7 +229,7 @@ Partial Public Class FrmGen22
                 Me.grbEncabezado.Enabled = True
                 Me.tstMenu.Enabled = True
             Else
-                If iResp = 30 Then
+                If iResp = 1 Then
                     Me.iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El usuario no tiene privilegios para realizar esta operación", 30)
                     Me.PicMsg.Focus()
                 Else

@@ -204,6 +204,71 @@ Public Class DestajoTests
         Sql("DELETE FROM procesos WHERE id_pross = 9241")
     End Sub
 
+    ' Cerrar semana lista las semanas del año ("Semana N") y elige la que corre; Cerrar con la clave
+    ' del usuario (admin: AutorizaProceso da 0, autorizado) marca las capturas de la semana idmolde 2 y
+    ' la semana 'F' (antes: "Contraseña incorrecta"); Abrir semana y Abrir las vuelven a 1 y 'T';
+    ' Cerrar por folio, con el Sí, cierra sólo ese folio.
+    <Fact>
+    Public Sub AsignacionDeCuponesCierraYAbreLaSemanaYElFolio()
+        AbreEmpresaDemo()
+        BorraCierre()
+        Sql("INSERT INTO tblcalendario (id, numsemana, diaini, diafin, anio, estado) VALUES (85101, 51, @p0, @p1, @p2, 'T')", Today.AddDays(-1), Today.AddDays(5), Now.Year)
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idmolde, cupones, fecha, fechatra, horacap) VALUES (85101, 85101, 85101, 1, 85101, @p0, @p0, '10:00'), (85102, 85102, 85101, 1, 85102, @p0, @p0, '10:05')", Today)
+        Dim moldes As Func(Of Integer()) = Function() Sql("SELECT idmolde FROM tblcapturaoper WHERE ident IN (85101, 85102) ORDER BY ident").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+        Dim estado As Func(Of String) = Function() CStr(Sql("SELECT estado FROM tblcalendario WHERE id = 85101").Rows(0)(0)).Trim
+        Dim avisos As New List(Of String)
+        Dim agregados As List(Of Integer) = SiembraMinutosDelDia(85101)
+        Try
+            EnCulturaMx(
+                Sub()
+                    EnLaOpcion(Of FrmGen22)("M70002", avisos,
+                        Sub(frm)
+                            Dim clave As TextBox = CType(Campo(frm, "txtPwd"), TextBox)
+                            Llama(frm, "ToolStripButton12_Click", frm, EventArgs.Empty)
+                            Assert.True(CType(Campo(frm, "pnlCerrar"), Panel).Visible, String.Join(" | ", avisos))
+                            Assert.Equal(85101, CInt(CType(Campo(frm, "cmbSemanas"), ComboBox).SelectedValue))
+                            Assert.Equal("Semana 51", CType(Campo(frm, "cmbSemanas"), ComboBox).Text)
+                            CType(Campo(frm, "rdbSemana"), RadioButton).Checked = True
+                            clave.Text = "admin"
+                            Llama(frm, "ToolStripButton13_Click", frm, EventArgs.Empty)
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos) & CType(Campo(frm, "LblInfo"), Label).Text)
+                            Assert.Equal({2, 2}, moldes())
+                            Assert.Equal("F", estado())
+                            ' Con la semana de hoy cerrada, la fecha laboral avisa y vuelve a hoy sin repetir el aviso sin
+                            ' fin (antes, Now con su hora volvía a cambiarla; a los 3 avisos la prueba abre la semana).
+                            Using reabre As New Timer With {.Interval = 200}
+                                AddHandler reabre.Tick, Sub() If avisos.Count > 2 Then Sql("UPDATE tblcalendario SET estado='T' WHERE id = 85101")
+                                reabre.Start()
+                                CType(Campo(frm, "dtpFechaLab"), DateTimePicker).Value = Now
+                            End Using
+                            Assert.Equal(2, avisos.Count)
+                            Llama(frm, "ToolStripButton15_Click", frm, EventArgs.Empty)
+                            clave.Text = "admin"
+                            Llama(frm, "ToolStripButton14_Click", frm, EventArgs.Empty)
+                            Assert.Equal({1, 1}, moldes())
+                            Assert.Equal("T", estado())
+                            Llama(frm, "ToolStripButton12_Click", frm, EventArgs.Empty)
+                            CType(Campo(frm, "rdbFolio"), RadioButton).Checked = True
+                            CType(Campo(frm, "txtFolCerr"), TextBox).Text = "85101"
+                            clave.Text = "admin"
+                            Using ContestaSi(avisos)
+                                Llama(frm, "ToolStripButton13_Click", frm, EventArgs.Empty)
+                            End Using
+                            Assert.Equal({2, 1}, moldes())
+                            Assert.False(CType(Campo(frm, "pnlCerrar"), Panel).Visible)
+                        End Sub)
+                End Sub)
+        Finally
+            BorraCierre()
+            BorraMinutosDelDia(85101, agregados)
+        End Try
+    End Sub
+
+    Private Shared Sub BorraCierre()
+        Sql("DELETE FROM tblcapturaoper WHERE ident IN (85101, 85102)")
+        Sql("DELETE FROM tblcalendario WHERE id = 85101")
+    End Sub
+
     ' Cupón productivo (FrmIng22) desde el menú: abre con el tipo del primer cupón de tblEtiqueta; F3
     ' no ofrece la orden liberada (seguimiento 21) y sí la que está en producción (22 en adelante); la
     ' elección llena producto y total, las piezas por bulto dan los bultos, Guardar con otra contraseña

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Typed DataSet of the reports (its DtsReportes.xsd is not in the sources). The RDLC layouts read
 ''' "DtsReportes_dttReportes" and "DtsReportes_dttImagen"; FrmGen28 and FrmGen29 bind their grids to
-''' the table "Data". Only the members the forms use are here.
+''' the table "Data". Only the members the forms use are here. As a designer's typed tables, dttReportes
+''' and dttImagen are enumerations of their rows (TypedTableBase), which FrmReportes02 takes as IEnumerable.
 ''' </summary>
 <Global.System.ComponentModel.DesignerCategory("code"), Global.System.ComponentModel.ToolboxItem(True)>
 Partial Public Class DtsReportes
@@ -46,10 +47,10 @@ Partial Public Class DtsReportes
     ''' bytes (ImageToByte).
     ''' </summary>
     Public Class dttReportesDataTable
-        Inherits Global.System.Data.DataTable
+        Inherits Global.System.Data.TypedTableBase(Of dttReportesRow)
 
         Public Sub New()
-            MyBase.New("dttReportes")
+            Me.TableName = "dttReportes"
             For i As Integer = 1 To 30
                 Me.Columns.Add("Col" & i, GetType(String))
             Next
@@ -344,10 +345,10 @@ Partial Public Class DtsReportes
     ''' One picture per row (FrmGen22: a rendered sheet of three coupons).
     ''' </summary>
     Public Class dttImagenDataTable
-        Inherits Global.System.Data.DataTable
+        Inherits Global.System.Data.TypedTableBase(Of dttImagenRow)
 
         Public Sub New()
-            MyBase.New("dttImagen")
+            Me.TableName = "dttImagen"
             Me.Columns.Add("cImagen", GetType(Byte()))
         End Sub
 

@@ -112,9 +112,9 @@ Partial Public Class FrmGen22
                     limpiaPanel()
                 End If
 
-                ' Copies the 15 template labels into slot iRow. Only index 2, 6 or 10 of the slot
+                ' Copies the 11 template labels into slot iRow. Only index 2, 6 or 10 of the slot
                 ' also receives the image.
-                For idL = 0 To 14
+                For idL = 0 To lblFte1.Count - 1
                     If iRow = 0 Then
                         If idL = 2 Then
                             lblDst1(idL).Text = lblFte1(idL).Text
@@ -224,7 +224,7 @@ Partial Public Class FrmGen22
                 Next
             End If
 
-            Dim rep As FrmReportes02 = New FrmReportes02("RptOrdCup.rdlc", "DtsReportes_dttReportes", dtsR.Tables("Datos"), "DtsReportes_dttImagen", dtsR.Tables("Imagenes"))
+            Dim rep As FrmReportes02 = New FrmReportes02("RptOrdCup.rdlc", "DtsReportes_dttReportes", dtsR.Tables("dttReportes"), "DtsReportes_dttImagen", dtsR.Tables("dttImagen"))
             rep.addParametros("NombreEmp", FrmPrincipal.PNomEmpresa)
             ' Lote is taken from column 8 of the first coupon.
             rep.addParametros("Lote", dtsInfo.Rows(0)(8).ToString.Trim())
@@ -253,12 +253,12 @@ Partial Public Class FrmGen22
     End Sub
 
     ''' <summary>
-    ''' Clears the text of the 15 labels in all three slots. Index 2 is the exception: its image is
+    ''' Clears the text of the 11 labels in all three slots. Index 2 is the exception: its image is
     ''' cleared and its text is kept.
     ''' </summary>
     Private Sub limpiaPanel()
         Dim idL As Integer
-        For idL = 0 To 14
+        For idL = 0 To lblDst1.Count - 1
             If idL = 2 Then
                 lblDst1(idL).Image = Nothing
                 lblDst2(idL).Image = Nothing

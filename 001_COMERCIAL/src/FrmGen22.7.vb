@@ -132,7 +132,7 @@ Partial Public Class FrmGen22
                         For i = 0 To dgvAsigna.RowCount - 1
                             ' Each queued row moves its capture to the operator id held in column
                             ' 6.
-                            iClsManttoTablas.operacion("UPDATE tblcapturaoper SET idoperador=" & CLng(dgvAsigna(6, i).Value) & " WHERE ident=" & CLng(dgvAsigna(0, i).Value))
+                            iClsManttoTablas.operacion("UPDATE tblcapturaoper SET idoperador=" & CLng(dgvAsigna(6, i).Value) & " WHERE ident=" & CLng(dgvAsigna(5, i).Value))
                         Next
                         plnAsigna.Visible = True
                         grbEncabezado.Enabled = True

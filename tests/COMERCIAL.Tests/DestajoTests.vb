@@ -204,6 +204,110 @@ Public Class DestajoTests
         Sql("DELETE FROM procesos WHERE id_pross = 9241")
     End Sub
 
+    ' Capturas propias: la orden 85201 (cliente C001) con los cupones 8520101-8520104 de la actividad
+    ' AC85B; los tres primeros capturados a OPA85B en el folio 85201, el cuarto a OPB85B en el 85202.
+    ' El ident de cada captura es el id de su cupón (85201-85204), así que el folio 85202 es también el
+    ' ident de la captura del cupón 8520102. Con los minutos del día, que la forma lee al abrir.
+    Private Shared Sub SiembraCapturas()
+        BorraCapturas()
+        SiembraMinutosDelDia(85201)
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (85201, 'P85B', 'PROCESO 85B')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (85201, 'AC85B', 'COSTURA 85B', 3.75, 7.5, 1, 85201)")
+        Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (85201, 'OPA85B', 'OPERARIA A 85B', 85201), (85202, 'OPB85B', 'OPERARIA B 85B', 85201), (85203, 'OPC85B', 'OPERARIA C 85B', 85201)")
+        Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, unidad, seccion, cantidad, producir, orden, folio, cidmovim01, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) VALUES (85201, '0', 'PT001', 1, '1', 1, 30.5, 30.5, 85201, 'B85', 85201, 'PRODUCTO TERMINADO UNO', 0, 0, '', 'OP')")
+        Sql("INSERT INTO transacciodocto (iddocto, folio, concep, tipomov, codcteprov, serie, muestra) VALUES (85201, 85201, 'OP', 'OrdProd', 'C001', '', 0)")
+        Sql("INSERT INTO transacciomovi (idmovi, iddocto, codprod, unidades) VALUES (85201, 85201, 'PT001', 30.5)")
+        For c As Integer = 1 To 4
+            Sql("INSERT INTO tblCupones (Id, Id_docto, Id_prod, Id_act, Num_bulto, Num_piezas, Total_bult, Total_prod, Cod_barra, Fecha_crea, Id_user, Impreso, Estatus, Tipo_cupon, Id_ConImp, Min_CI, Id_proceso) VALUES (@p0, 85201, 1, 85201, @p1, @p2, 4, 30.5, @p3, @p4, 1, 1, 1, 1, 0, 0, 85201)",
+                85200 + c, c, If(c = 4, 6.5, 8), "85201" & c.ToString("00"), New Date(2026, 12, 7))
+            Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idmolde, idactivida, totalpza, fecha, cupones, cancela, cost_act, minu_act) VALUES (@p0, @p1, @p2, 1, 85201, @p3, @p4, @p0, 0, 3.75, 7.5)",
+                85200 + c, If(c = 4, 85202, 85201), If(c = 4, 85202, 85201), If(c = 4, 6.5, 8), New Date(2026, 12, 7))
+        Next
+    End Sub
+
+    Private Shared Sub BorraCapturas()
+        Sql("DELETE FROM tblcapturaoper WHERE ident BETWEEN 85201 AND 85204")
+        Sql("DELETE FROM tblCupones WHERE Id BETWEEN 85201 AND 85204")
+        Sql("DELETE FROM transacciomovi WHERE idmovi = 85201")
+        Sql("DELETE FROM transacciodocto WHERE iddocto = 85201")
+        Sql("DELETE FROM planea_produccion WHERE ident = 85201")
+        Sql("DELETE FROM tbloperarios WHERE idoperario BETWEEN 85201 AND 85203")
+        Sql("DELETE FROM tblactividades WHERE idactivid = 85201")
+        Sql("DELETE FROM procesos WHERE id_pross = 85201")
+        Sql("DELETE FROM tblconfiguraciontk WHERE ident = 85201 AND ctipodoc IN (661, 663)")
+    End Sub
+
+    ' Reasignar desde el menú: el cupón 8520104 (folio 85202, OPB85B) escaneado para OPC85B y Aceptar con
+    ' la clave admin lo pasa a OPC85B; la captura de ident 85202 (cupón 8520102 del folio 85201) se queda
+    ' con OPA85B (antes se actualizaba por el folio del renglón, no por el ident de la captura).
+    <Fact>
+    Public Sub ReasignarPasaElCuponEscogidoAlOtroOperario()
+        AbreEmpresaDemo()
+        SiembraCapturas()
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of FrmGen22)("M70002", avisos,
+                Sub(frm)
+                    Llama(frm, "ToolStripButton8_Click", frm, EventArgs.Empty)
+                    Using EligeEnBusqueda("OPC85B", avisos)
+                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                    End Using
+                    Dim cupon As TextBox = CType(Campo(frm, "txtCuponCap"), TextBox)
+                    cupon.Text = "8520104"
+                    Llama(frm, "txtCuponCap_KeyPress", cupon, New KeyPressEventArgs(ChrW(13)))
+                    Assert.Equal(1, CType(Campo(frm, "dgvAsigna"), DataGridView).Rows.Count)
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "ToolStripButton7_Click", frm, EventArgs.Empty)
+                End Sub)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Dim dt As DataTable = Sql("SELECT ident, idoperador FROM tblcapturaoper WHERE ident BETWEEN 85201 AND 85204 ORDER BY ident")
+            Assert.Equal({85201, 85201, 85201, 85203}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("idoperador"))).ToArray())
+        Finally
+            BorraCapturas()
+        End Try
+    End Sub
+
+    ' Imprimir desde el menú: con la plantilla de etiqueta 1 (producto, bulto, piezas, código y su barra,
+    ' orden, actividad, fecha), el folio 85201 dibuja una imagen con las etiquetas de sus tres cupones y
+    ' el reporte la recibe con la unidad y el producto de la orden (antes: "Index was out of range" al
+    ' copiar 15 etiquetas de listas de 11; el reporte pedía tablas que el DataSet no tiene).
+    <Fact>
+    Public Sub ImprimirDaLasEtiquetasDeLosCuponesDelFolio()
+        AbreEmpresaDemo()
+        SiembraCapturas()
+        Dim plantilla As DataTable = Sql("SELECT col1, col2, col3, col4, col5, col6, col7, col8 FROM tblEtiqueta WHERE Id = 1")
+        Sql("UPDATE tblEtiqueta SET col1='Codigo del producto', col2='Bultos', col3='Piezas', col4='Codigo de barras', col5='', col6='Orden de produccion', col7='Nombre actividad', col8='Fecha' WHERE Id = 1")
+        Dim avisos As New List(Of String)
+        Dim reporte As FrmReportes02 = Nothing
+        Dim dibujadas As New List(Of String)
+        Try
+            EnCulturaMx(
+                Sub()
+                    EnLaOpcion(Of FrmGen22)("M70002", avisos,
+                        Sub(frm)
+                            CType(Campo(frm, "txtFolio"), TextBox).Text = "85201"
+                            ' Lo que tienen las etiquetas de las tres casillas cuando la forma dibuja el panel en la imagen.
+                            AddHandler CType(Campo(frm, "pnlEtiContent"), Panel).Paint,
+                                Sub() dibujadas.AddRange({"lblDst1", "lblDst2", "lblDst3"}.Select(Function(n) String.Join(" ", CType(Campo(frm, n), List(Of Label)).Take(4).Select(Function(l) l.Text))))
+                            Llama(frm, "ToolStripButton3_Click_1", frm, EventArgs.Empty)
+                            reporte = Application.OpenForms.OfType(Of FrmReportes02)().FirstOrDefault()
+                        End Sub)
+                End Sub)
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal({"PT001 Bulto: 1 PZAS : 8.0000 8520101", "PT001 Bulto: 2 PZAS : 8.0000 8520102", "PT001 Bulto: 3 PZAS : 8.0000 8520103"}, dibujadas.OrderBy(Function(t) t).ToArray())
+            Assert.NotNull(reporte)
+            Dim fuentes = reporte.ReportViewer3.LocalReport.DataSources
+            Dim datos = CType(fuentes.First(Function(d) d.Name = "DtsReportes_dttReportes").Value, IEnumerable).Cast(Of DataRow).ToArray()
+            Assert.Equal({"PIEZA", "PRODUCTO TERMINADO UNO"}, {CStr(datos(0)("Col1")), CStr(datos(0)("Col2"))})
+            Dim imagenes = CType(fuentes.First(Function(d) d.Name = "DtsReportes_dttImagen").Value, IEnumerable).Cast(Of DataRow).ToArray()
+            Assert.Equal(1, imagenes.Length)
+        Finally
+            If reporte IsNot Nothing Then reporte.Close()
+            Sql("UPDATE tblEtiqueta SET col1=@p0, col2=@p1, col3=@p2, col4=@p3, col5=@p4, col6=@p5, col7=@p6, col8=@p7 WHERE Id = 1", plantilla.Rows(0).ItemArray)
+            BorraCapturas()
+        End Try
+    End Sub
+
     ' Cupón productivo (FrmIng22) desde el menú: abre con el tipo del primer cupón de tblEtiqueta; F3
     ' no ofrece la orden liberada (seguimiento 21) y sí la que está en producción (22 en adelante); la
     ' elección llena producto y total, las piezas por bulto dan los bultos, Guardar con otra contraseña

@@ -182,7 +182,7 @@ Partial Public Class FrmGen22
 
                     ' Column 8 = "0" means the coupon row was never saved, so a full row is
                     ' inserted. Any other value only rewrites the work date, minutes and shift
-                    ' times of the existing row, found by the ident in column 1.
+                    ' times of the existing row, found by the ident in column 16.
                     If dgvAsignacion.Item(8, j).Value.ToString.Trim = "0" Then
                         'Grabado totalmente
                         Dim VSiguiente As String = iCLSdevuelveDts.DevuelveValor("Id_act", "tblCupones", "where id=" & NumeroSql(dgvAsignacion.Item(0, j).Value.ToString), "S").Trim
@@ -202,7 +202,7 @@ Partial Public Class FrmGen22
                         iClsManttoTablas.operacion("UPDATE tblcapturaoper set fechatra =" & fechalab2 _
                         & ",jornamin=" & Val(txtMinJornadas.Text) _
                         & ",comidmin=" & Val(txtMinComida.Text) _
-                        & ",horajor='" & horaJ & "',horajorf='" & horaJF & "' WHERE ident=" & NumeroSql(dgvAsignacion.Item(1, j).Value.ToString))
+                        & ",horajor='" & horaJ & "',horajorf='" & horaJF & "' WHERE ident=" & NumeroSql(dgvAsignacion.Item(16, j).Value.ToString))
 
                     End If
 

@@ -136,7 +136,8 @@ Public Class DestajoTests
     ' (Enter) agrega su cupón, los minutos suman piezas por minutos de la actividad, un código que no
     ' existe no se agrega, y Grabar deja los dos cupones en tblcapturaoper a nombre del operario, con
     ' los minutos de la actividad (minu_act, que leen Nómina diaria y Eficiencias; antes 0); el F3
-    ' del folio la vuelve a listar.
+    ' del folio la vuelve a listar con cada valor bajo su encabezado, y con otros minutos de jornada
+    ' y un cupón más Grabar actualiza los dos guardados (por su ident) e inserta sólo el nuevo.
     <Fact>
     Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
         AbreEmpresaDemo()
@@ -147,7 +148,7 @@ Public Class DestajoTests
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) VALUES (9241, '0', 'MP001', 2, 1, 20, 20, 9241, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
         Sql("INSERT INTO transacciodocto (folio, concep, serie, muestra) VALUES (9241, 'OP', '', 0)")
         Sql("INSERT INTO tblCupones (Id, Id_docto, Id_prod, Id_act, Num_bulto, Num_piezas, Total_bult, Total_prod, Cod_barra, Fecha_crea, Id_user, Impreso, Estatus, Tipo_cupon, Id_ConImp, Min_CI, Id_proceso) " &
-            "VALUES (9241, 9241, 2, 9241, 1, 10, 2, 15.5, '924101', @p0, 1, 0, 1, 1, 0, 0, 9241), (9242, 9241, 2, 9241, 2, 5.5, 2, 15.5, '924102', @p0, 1, 0, 1, 1, 0, 0, 9241)", Today)
+            "VALUES (9241, 9241, 2, 9241, 1, 10, 2, 15.5, '924101', @p0, 1, 0, 1, 1, 0, 0, 9241), (9242, 9241, 2, 9241, 2, 5.5, 2, 15.5, '924102', @p0, 1, 0, 1, 1, 0, 0, 9241), (85301, 9241, 2, 9241, 3, 2, 3, 17.5, '853011', @p0, 1, 0, 1, 1, 0, 0, 9241)", Today)
         Dim etiqueta As Boolean = Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0
         If etiqueta Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9241, 1, 'CUPON PRODUCTIVO 9241', 'CP', 110, 51)")
         Dim agregados As List(Of Integer) = SiembraMinutosDelDia(9241)
@@ -177,16 +178,24 @@ Public Class DestajoTests
                                 Llama(frm, "Button1_Click", frm, EventArgs.Empty)
                             End Using
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
-                            Assert.Equal({"924101", "924102"}, CType(Campo(frm, "dgvAsignacion"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(5).Value).Trim).OrderBy(Function(c) c).ToArray())
+                            Dim filas = CType(Campo(frm, "dgvAsignacion"), DataGridView).Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CStr(r.Cells("cCodigo").Value))
+                            Assert.Equal({"924101", "924102"}, filas.Select(Function(r) CStr(r.Cells("cCodigo").Value).Trim).ToArray())
+                            Assert.Equal({"MP001", "CORTE 9241", "1", "1"}, {"cIdProd", "cActividad", "cIdAsig", "cEstatus"}.Select(Function(c) CStr(filas.First.Cells(c).Value).Trim).ToArray())
                             Assert.Equal(186.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))
                             Assert.Equal(comida, CType(Campo(frm, "txtMinComida"), TextBox).Text)
+                            CType(Campo(frm, "txtMinJornadas"), TextBox).Text = "525.5"
+                            codigo.Text = "853011"
+                            Llama(frm, "txtCodPrin_KeyPress", codigo, New KeyPressEventArgs(ChrW(13)))
+                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                         End Sub)
                 End Sub)
-            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act, minu_act FROM tblcapturaoper WHERE cupones IN (9241, 9242) ORDER BY cupones")
-            Assert.Equal({9241, 9242}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
-            Assert.Equal(9241, CInt(dt.Rows(0)("idoperador")))
+            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act, minu_act, jornamin FROM tblcapturaoper WHERE cupones IN (9241, 9242, 85301) ORDER BY cupones")
+            Assert.Equal({9241, 9242, 85301}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
+            Assert.Equal(9241, CInt(dt.Rows(2)("idoperador")))
             Assert.Equal(2.5, CDbl(dt.Rows(1)("cost_act")))
-            Assert.Equal({12.0, 12.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("minu_act"))).ToArray())
+            Assert.Equal({12.0, 12.0, 12.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("minu_act"))).ToArray())
+            Assert.Equal({525.5, 525.5, 525.5}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("jornamin"))).ToArray())
         Finally
             BorraCuponesEscaneados()
             If etiqueta Then Sql("DELETE FROM tblEtiqueta WHERE Id = 9241")
@@ -195,8 +204,8 @@ Public Class DestajoTests
     End Sub
 
     Private Shared Sub BorraCuponesEscaneados()
-        Sql("DELETE FROM tblcapturaoper WHERE cupones IN (9241, 9242)")
-        Sql("DELETE FROM tblCupones WHERE Id IN (9241, 9242)")
+        Sql("DELETE FROM tblcapturaoper WHERE cupones IN (9241, 9242, 85301)")
+        Sql("DELETE FROM tblCupones WHERE Id IN (9241, 9242, 85301)")
         Sql("DELETE FROM transacciodocto WHERE folio = 9241 AND concep = 'OP'")
         Sql("DELETE FROM planea_produccion WHERE ident = 9241")
         Sql("DELETE FROM tbloperarios WHERE idoperario = 9241")

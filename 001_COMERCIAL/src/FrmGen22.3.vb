@@ -195,8 +195,10 @@ Partial Public Class FrmGen22
                         "," & fechalab2 & "," & Val(txtMinJornadas.Text) & "," & Val(txtMinComida.Text) &
                         ",'" & horaJ & "','" & dgvAsignacion.Item(6, j).Value.ToString.Trim.Replace("'", "''") & "'," & sMovOmitido & ",'" & horaJF &
                         "'," & NumeroSql(dgvAsignacion.Item(13, j).Value.ToString) & "," & NumeroSql(dgvAsignacion.Item(14, j).Value.ToString) & ")")
-                        ' Column 8 is set to "1" only after the insert call has returned.
+                        ' Column 8 is set to "1" only after the insert call has returned, and column 16
+                        ' takes the new row's ident, by which a later Grabar updates it.
                         dgvAsignacion.Item(8, j).Value = "1"
+                        dgvAsignacion.Item(16, j).Value = ClsFuncionesTK.ConsultaParametros("SELECT MAX(ident) FROM tblcapturaoper WHERE folio=@p0 AND cupones=@p1", CDec(txtFolio.Text), CDec(dgvAsignacion.Item(0, j).Value)).Rows(0)(0)
                     Else
                         'Grabado parcialmente, solo actualiza horario
                         iClsManttoTablas.operacion("UPDATE tblcapturaoper set fechatra =" & fechalab2 _

@@ -135,7 +135,8 @@ Public Class DestajoTests
     ' Asignación de cupones desde el menú: con el operario escogido, cada código de barras tecleado
     ' (Enter) agrega su cupón, los minutos suman piezas por minutos de la actividad, un código que no
     ' existe no se agrega, y Grabar deja los dos cupones en tblcapturaoper a nombre del operario, con
-    ' los minutos de la actividad (minu_act, que leen Nómina diaria y Eficiencias; antes 0); el F3
+    ' los minutos de la actividad (minu_act, que leen Nómina diaria y Eficiencias; antes 0), y otra vez
+    ' los actualiza por su ident (antes: ident vacío o el código de barras); el F3
     ' del folio la vuelve a listar con cada valor bajo su encabezado, y con otros minutos de jornada
     ' y un cupón más Grabar actualiza los dos guardados (por su ident) e inserta sólo el nuevo.
     <Fact>
@@ -172,6 +173,7 @@ Public Class DestajoTests
                             Assert.Equal(186.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' (10 + 5.5) x 12
                             Dim comida As String = CType(Campo(frm, "txtMinComida"), TextBox).Text
                             Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)   ' otra vez: actualiza los guardados
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                             ' El F3 del folio vuelve a abrir la captura (antes: cod_barra ambigua).
                             Using EligeEnBusqueda(CType(Campo(frm, "txtFolio"), TextBox).Text, avisos)

@@ -182,7 +182,7 @@ Partial Public Class FrmGen22
 
                     ' Column 8 = "0" means the coupon row was never saved, so a full row is
                     ' inserted. Any other value only rewrites the work date, minutes and shift
-                    ' times of the existing row, found by the ident in column 1.
+                    ' times of the existing row, found by the ident in column 16.
                     If dgvAsignacion.Item(8, j).Value.ToString.Trim = "0" Then
                         'Grabado totalmente
                         Dim VSiguiente As String = iCLSdevuelveDts.DevuelveValor("Id_act", "tblCupones", "where id=" & NumeroSql(dgvAsignacion.Item(0, j).Value.ToString), "S").Trim
@@ -195,14 +195,16 @@ Partial Public Class FrmGen22
                         "," & fechalab2 & "," & Val(txtMinJornadas.Text) & "," & Val(txtMinComida.Text) &
                         ",'" & horaJ & "','" & dgvAsignacion.Item(6, j).Value.ToString.Trim.Replace("'", "''") & "'," & sMovOmitido & ",'" & horaJF &
                         "'," & NumeroSql(dgvAsignacion.Item(13, j).Value.ToString) & "," & NumeroSql(dgvAsignacion.Item(14, j).Value.ToString) & ")")
-                        ' Column 8 is set to "1" only after the insert call has returned.
+                        ' Column 8 is set to "1" only after the insert call has returned, and column 16
+                        ' takes the new row's ident, by which a later Grabar updates it.
                         dgvAsignacion.Item(8, j).Value = "1"
+                        dgvAsignacion.Item(16, j).Value = ClsFuncionesTK.ConsultaParametros("SELECT MAX(ident) FROM tblcapturaoper WHERE folio=@p0 AND cupones=@p1", CDec(txtFolio.Text), CDec(dgvAsignacion.Item(0, j).Value)).Rows(0)(0)
                     Else
                         'Grabado parcialmente, solo actualiza horario
                         iClsManttoTablas.operacion("UPDATE tblcapturaoper set fechatra =" & fechalab2 _
                         & ",jornamin=" & Val(txtMinJornadas.Text) _
                         & ",comidmin=" & Val(txtMinComida.Text) _
-                        & ",horajor='" & horaJ & "',horajorf='" & horaJF & "' WHERE ident=" & NumeroSql(dgvAsignacion.Item(1, j).Value.ToString))
+                        & ",horajor='" & horaJ & "',horajorf='" & horaJF & "' WHERE ident=" & NumeroSql(dgvAsignacion.Item(16, j).Value.ToString))
 
                     End If
 

@@ -326,7 +326,7 @@ Partial Public Class FrmCmp01
             End If
 
             'metodo que guarda desde un pedido de orden de compra
-            If idPedido = 0 Then
+            If dIdPedido = 0 Then
                 If varClienteStock = 1 Then
                     ' The SDK is started just before each save and closed right after it, so it
                     ' stays open only for that save.

@@ -16,11 +16,7 @@ Partial Public Class FrmCmp01
 
             lr_err = 0
 
-            If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                intconfig = ICLSdevuelveDts.DevuelveValor("Ciddocum01", "Mgw10008", "WHERE cidconce01=2 and Cfolio=" & txtFolio.Text, "I")
-            Else
-                intconfig = ICLSdevuelveDts.DevuelveValor("CIDDOCUMENTO ", "admDocumentos", "WHERE CIDCONCEPTODOCUMENTO =2 and Cfolio=" & txtFolio.Text, "I")
-            End If
+            intconfig = dIdPedido
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=0")
@@ -60,6 +56,8 @@ Partial Public Class FrmCmp01
                     llavep.aCosto = costos_
                     llavep.aPrecio = precios_
                     llavep.aUnidades = unidades_
+                    llavep.aCodProdSer = cref2
+                    llavep.aCodAlmacen = LetraAlmacen
 
                     Dim pidtMov As Integer = 0
 
@@ -241,9 +239,9 @@ Partial Public Class FrmCmp01
 
             End If
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & iva)
+                IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & ivaEmpresa)
             Else
-                IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & iva)
+                IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & ivaEmpresa)
             End If
 
         Catch ex As Exception

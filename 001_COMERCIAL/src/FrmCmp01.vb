@@ -79,7 +79,7 @@ Partial Public Class FrmCmp01
     Private idMoned2, idMoned1, idcliente As Integer
     Private listaPre As Boolean
     Private iva As Double
-    ' The host's tax rate as read at load; gravar zeroes it while saving and puts this back.
+    ' The host's tax rate as read at load; gravar and gravarMov zero it while saving and put this back.
     Private ivaEmpresa As Double
     Private textGrid As String
     ''' <summary>

@@ -352,16 +352,22 @@ namespace HostSdk
                     { "CAFECTAEXISTENCIA", AfectaExistencia(d[0]) }
                 };
                 Inserta("admMovimientos", datos);
-                Ejecuta("UPDATE admDocumentos SET CNETO = (SELECT SUM(CNETO) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
-                        "CIMPUESTO1 = (SELECT SUM(CIMPUESTO1) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
-                        "CTOTAL = (SELECT SUM(CTOTAL) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
-                        "CTOTALUNIDADES = (SELECT SUM(CUNIDADES) FROM admMovimientos WHERE CIDDOCUMENTO = @p0) WHERE CIDDOCUMENTO = @p0", aIdDocumento);
+                Totales(aIdDocumento);
                 Existencia(id, 1);
                 idDocumento = aIdDocumento; idMovimiento = id; datosMov = null;
                 return 0;
             });
             if (r == 0) aIdMovimiento = id;
             return r;
+        }
+
+        /// <summary>The document's amounts and units are the sums of its movements'.</summary>
+        static void Totales(int idDoc)
+        {
+            Ejecuta("UPDATE admDocumentos SET CNETO = (SELECT SUM(CNETO) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
+                    "CIMPUESTO1 = (SELECT SUM(CIMPUESTO1) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
+                    "CTOTAL = (SELECT SUM(CTOTAL) FROM admMovimientos WHERE CIDDOCUMENTO = @p0), " +
+                    "CTOTALUNIDADES = (SELECT SUM(CUNIDADES) FROM admMovimientos WHERE CIDDOCUMENTO = @p0) WHERE CIDDOCUMENTO = @p0", idDoc);
         }
 
         /// <summary>1 entry, 2 exit, 0 none: from the document model when the table carries it.</summary>
@@ -447,7 +453,21 @@ namespace HostSdk
                 if (idMovimiento != 0)
                 {
                     Existencia(idMovimiento, -1);
+                    // Units and price edited: the units follow the captured units (one unit here), the
+                    // pending units move by the change, and the line's and the document's amounts are
+                    // worked out again as when the movement was added.
+                    var antes = Fila("SELECT CUNIDADES FROM admMovimientos WHERE CIDMOVIMIENTO = @p0", idMovimiento);
+                    if (datos.ContainsKey("CUNIDADESCAPTURADAS") && !datos.ContainsKey("CUNIDADES")) datos["CUNIDADES"] = datos["CUNIDADESCAPTURADAS"];
                     Actualiza("admMovimientos", datos, "CIDMOVIMIENTO", idMovimiento);
+                    if (datos.ContainsKey("CUNIDADES") || datos.ContainsKey("CPRECIO"))
+                    {
+                        Ejecuta("UPDATE admMovimientos SET CUNIDADESPENDIENTES = COALESCE(CUNIDADESPENDIENTES, 0) + COALESCE(CUNIDADES, 0) - @p1, " +
+                                "CNETO = COALESCE(CUNIDADES, 0) * COALESCE(CPRECIO, 0), " +
+                                "CIMPUESTO1 = COALESCE(CUNIDADES, 0) * COALESCE(CPRECIO, 0) * COALESCE(CPORCENTAJEIMPUESTO1, 0) / 100, " +
+                                "CTOTAL = COALESCE(CUNIDADES, 0) * COALESCE(CPRECIO, 0) * (1 + COALESCE(CPORCENTAJEIMPUESTO1, 0) / 100) " +
+                                "WHERE CIDMOVIMIENTO = @p0", idMovimiento, Numero(antes[0]));
+                        Totales(idDocumento);
+                    }
                     Existencia(idMovimiento, 1);
                     datosMov = null;
                     return 0;

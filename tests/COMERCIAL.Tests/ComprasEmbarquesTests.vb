@@ -245,8 +245,9 @@ Public Class ComprasEmbarquesTests
     ' etiqueta; Tab del almacén a la cantidad de la primera partida (ya con la segunda) y Tab sin celda
     ' actual (Mono, desde la última celda) no avisan nada; Guardar la deja en
     ' el sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar la
-    ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total; con otra cantidad (sus
-    ' partidas traen su fecha) Guardar la deja sin aviso y la tasa del sistema administrativo vuelve.
+    ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total; con otra cantidad y una
+    ' partida más, Guardar la deja sin aviso en el mismo folio (ningún documento nuevo), con las
+    ' cantidades nuevas también pendientes, y la tasa del sistema administrativo vuelve.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
@@ -301,6 +302,8 @@ Public Class ComprasEmbarquesTests
                     Espera(Function() Not lector.IsBusy)
                     Assert.Equal({"El documento: " & folio & " se cargo correctamente"}, avisos)
                     Assert.Equal("PRV9341", CType(Campo(frm, "TxtCodigo"), TextBox).Text)   ' la órden guardada, otra vez en pantalla
+                    Dim doc As DataRow = Sql("SELECT CIMPUESTO1, CTOTAL FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=9341 AND CFOLIO=@p0", CDbl(folio)).Rows(0)
+                    Assert.Equal({16.0, 325.91}, {CDbl(doc("CIMPUESTO1")), CDbl(doc("CTOTAL"))})
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Pausa(0.5)
                     Assert.Equal("El documento ya ha sido guardado", avisos.Last())
@@ -315,21 +318,23 @@ Public Class ComprasEmbarquesTests
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
                     Assert.Equal(325.91, CDbl(total.Text))
                     Assert.Equal("45.19", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP002").Cells("Cprecio").Value)
-                    ' la reabierta (sus partidas con fecha) con otra cantidad se guarda sin aviso, con sus fechas
+                    ' la reabierta con otra cantidad y una partida más se guarda sin aviso en su mismo folio
                     escribe("Ccantidad", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP001").Index, "7.5")
+                    compras.CurrentCell = compras.Item(0, compras.RowCount - 1)   ' el renglón vacío de la reabierta
+                    compras.CurrentCell.Value = "PT001"
+                    Llama(frm, "obtenerPrd")
+                    escribe("Calmacen", compras.RowCount - 1, "1")
+                    escribe("Ccantidad", compras.RowCount - 1, "2.5")
+                    escribe("Cprecio", compras.RowCount - 1, "80.4")
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Espera(Function() Not lector.IsBusy)
-                    Assert.Equal(3, avisos.Count)
-                    Assert.StartsWith("El documento: ", avisos.Last())
+                    Assert.Equal({"El documento: " & folio & " se cargo correctamente", "El documento ya ha sido guardado"}, avisos)
                 End Sub)
-            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
-            Assert.Equal(2, mov.Rows.Count)
-            Assert.Equal({10.5, 4.0}, {CDbl(mov.Rows(0)("CUNIDADES")), CDbl(mov.Rows(1)("CUNIDADES"))})
-            Assert.Equal({12.3, 45.19}, {CDbl(mov.Rows(0)("CPRECIO")), CDbl(mov.Rows(1)("CPRECIO"))})
-            Dim doc As DataRow = Sql("SELECT CIMPUESTO1, CTOTAL FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=9341 AND CFOLIO=@p0", CDbl(folio)).Rows(0)
-            Assert.Equal({16.0, 325.91}, {CDbl(doc("CIMPUESTO1")), CDbl(doc("CTOTAL"))})
-            mov = Sql("SELECT M.CUNIDADES FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO INNER JOIN fecha_cliente F ON F.Cidmovim01=M.CIDMOVIMIENTO WHERE D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO<>@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
-            Assert.Equal({7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
+            Assert.Equal(1, Sql("SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341").Rows.Count)   ' ningún documento nuevo
+            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CUNIDADESPENDIENTES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
+            Assert.Equal({2.5, 7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CUNIDADES"))))   ' PT001, MP001, MP002
+            Assert.Equal({2.5, 7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CUNIDADESPENDIENTES"))))   ' lo que el MRP cuenta en tránsito
+            Assert.Equal({80.4, 12.3, 45.19}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CPRECIO"))))
             Assert.Equal(tasa, Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0))   ' la tasa del sistema administrativo, de vuelta
         Finally
             Sql("UPDATE admParametros SET CIMPUESTO1=@p0", tasa)

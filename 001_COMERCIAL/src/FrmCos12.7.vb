@@ -88,9 +88,11 @@ Partial Public Class FrmCos12
         For i As Integer = 0 To dgvValorClasif.RowCount - 1
             If dgvValorClasif.Item(4, i).Value = 2 Then seleccion.Add(i)
         Next
+        ' La "Sec." de cada valor (columna 0) es su nivel: los comprados (1) se costean antes que lo fabricado con ellos.
+        seleccion = seleccion.OrderBy(Function(f) CInt(dgvValorClasif.Item(0, f).Value)).ToList()
         For n As Integer = 0 To seleccion.Count - 1
             Dim r As Integer = seleccion(n)
-            calculo(iNumMes, CInt(dgvValorClasif.Item(5, r).Value), 1, Convert.ToString(dgvValorClasif.Item(1, r).Value))
+            calculo(iNumMes, CInt(dgvValorClasif.Item(5, r).Value), CInt(dgvValorClasif.Item(0, r).Value), Convert.ToString(dgvValorClasif.Item(1, r).Value))
             bgwProgress.ReportProgress(CInt((n + 1) * 100 / seleccion.Count))
         Next
     End Sub

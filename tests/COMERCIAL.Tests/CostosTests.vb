@@ -784,8 +784,10 @@ Public Class CostosTests
     End Sub
 
     ' Trabajo (FrmCos12): la captura de costos iniciales lista MP9750 bajo su valor de clasificación
-    ' 9751; Aceptar guarda 4 como costo de marzo de 2030. Cálculo promedia la existencia inicial
-    ' (10 a 4) con la compra del mes (30 a 8): 280 / 40 = 7 queda en tblcostoclasif.costoper3.
+    ' 9751 (Sec. 1) y PT86210 bajo el 86201 (Sec. 2, antes por código); Aceptar guarda 4 y 3 como costos
+    ' de marzo de 2030. Cálculo promedia la existencia inicial de MP9750 (10 a 4) con la compra del mes
+    ' (30 a 8): 280 / 40 = 7; después, PT86210 toma lo que su orden 86211 sacó de MP9750 (10 a 7) sobre
+    ' lo que entró (5): 70 / 5 = 14, en tblcostoclasif.costoper3.
     <Fact>
     Public Sub CostoMensualPorClasificacionPromediaCompras()
         AbreEmpresaDemo()
@@ -794,8 +796,14 @@ Public Class CostosTests
         Sql("UPDATE admProductos SET CIDVALORCLASIFICACION4 = 9751 WHERE CIDPRODUCTO = 9750")
         Sql("INSERT INTO admClasificacionesValores (CIDVALORCLASIFICACION, CIDCLASIFICACION, CCODIGOVALORCLASIFICACION, CVALORCLASIFICACION) VALUES (9751, 28, 'CL9751', 'CLASIF 9751')")
         Sql("UPDATE tblconfiguraciontk SET valor=3, descrip='nivel' WHERE ident=71 AND ctipodoc=102")
-        Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='MP-9751-2_' WHERE ident=72 AND ctipodoc=102")
+        Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='1-9751-2_2-86201-2_' WHERE ident=72 AND ctipodoc=102")
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CPRECIOCAPTURADO, CAFECTAEXISTENCIA, CAFECTADOINVENTARIO, CFECHA) VALUES (9750, 9750, 34, 9750, 10, 5, 1, 1, @p0), (9751, 9751, 19, 9750, 30, 8, 1, 1, @p1)", New Date(2030, 2, 15), New Date(2030, 3, 10))
+        SiembraProducto(86210, "PT86210", "TERMINADO 86B")
+        Sql("UPDATE admProductos SET CIDVALORCLASIFICACION4 = 86201 WHERE CIDPRODUCTO = 86210")
+        Sql("INSERT INTO admClasificacionesValores (CIDVALORCLASIFICACION, CIDCLASIFICACION, CCODIGOVALORCLASIFICACION, CVALORCLASIFICACION) VALUES (86201, 28, 'CL86201', 'TERMINADOS 86B')")
+        Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'PT86210', 86210), ('PT86210', 'MP9750', 9750)")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, ent_prod, salida_act) VALUES (86211, '', 'OP', '', '0', 'PT86210', 86210, 5, 0), (86211, '', 'OP', '', 'PT86210', 'MP9750', 9750, 0, 10)")
+        Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 86211, '', '20/03/2030', 'OP')")
         Dim avisos As New List(Of String)
         Dim cultura As Globalization.CultureInfo = Globalization.CultureInfo.DefaultThreadCurrentCulture
         ' El cálculo corre en el BackgroundWorker: su hilo también lleva la cultura del programa.
@@ -804,11 +812,13 @@ Public Class CostosTests
             EnCulturaMx(Sub()
                             Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12
                                 frm.Show()
-                                Assert.Equal("CL9751", frm.dgvValorClasif.Item(1, 0).Value)
+                                Assert.Equal("CL9751", frm.dgvValorClasif.Item(1, 1).Value)
                                 frm.nudAnio.Value = 2030
                                 frm.cmbMes.SelectedIndex = 2
-                                Assert.Equal("MP9750", frm.dgvMp.Item(1, 1).Value)
-                                frm.dgvMp.Item(2, 1).Value = "4"
+                                Assert.Equal("PT86210", frm.dgvMp.Item(1, 1).Value)
+                                frm.dgvMp.Item(2, 1).Value = "3"
+                                Assert.Equal("MP9750", frm.dgvMp.Item(1, 3).Value)
+                                frm.dgvMp.Item(2, 3).Value = "4"
                                 frm.tsbAceptarSerieDev.PerformClick()
                                 Assert.Equal("Costos iniciales guardados", frm.LblInfo.Text)
                                 frm.ToolStripButton1.PerformClick()
@@ -820,7 +830,7 @@ Public Class CostosTests
             Globalization.CultureInfo.DefaultThreadCurrentCulture = cultura
         End Try
         Assert.Empty(avisos)
-        Assert.Equal(7D, CDec(Sql("SELECT costoper3 FROM tblcostoclasif WHERE idproducto = 9750 AND anioperiod = 2030")(0)(0)))
+        Assert.Equal({7D, 14D}, Sql("SELECT costoper3 FROM tblcostoclasif WHERE idproducto IN (9750, 86210) AND anioperiod = 2030 ORDER BY idproducto").Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray())
         BorraCostoClasif()
     End Sub
 
@@ -944,7 +954,12 @@ Public Class CostosTests
 
     Private Shared Sub BorraCostoClasif()
         Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO IN (9750, 9751)")
-        Sql("DELETE FROM tblcostoclasif WHERE idproducto = 9750")
+        Sql("DELETE FROM tblcostoclasif WHERE idproducto IN (9750, 86210)")
+        Sql("DELETE FROM transacciodocto WHERE concep = 'OP' AND folio = 86211")
+        Sql("DELETE FROM planea_produccion WHERE orden = 86211")
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (86210, 9750)")
+        Sql("DELETE FROM admClasificacionesValores WHERE CIDVALORCLASIFICACION = 86201")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 86210")
         Sql("UPDATE tblconfiguraciontk SET valor=0, descrip='' WHERE ident IN (71, 72) AND ctipodoc = 102")
         Sql("DELETE FROM admClasificacionesValores WHERE CIDVALORCLASIFICACION = 9751")
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9750")

@@ -787,7 +787,7 @@ Public Class CostosTests
     ' 9751 (Sec. 1) y PT86210 bajo el 86201 (Sec. 2, antes por código); Aceptar guarda 4 y 3 como costos
     ' de marzo de 2030. Cálculo promedia la existencia inicial de MP9750 (10 a 4) con la compra del mes
     ' (30 a 8): 280 / 40 = 7; después, PT86210 toma lo que su orden 86211 sacó de MP9750 (10 a 7) sobre
-    ' lo que entró (5): 70 / 5 = 14, en tblcostoclasif.costoper3.
+    ' lo que entró (5): 70 / 5 = 14, en tblcostoclasif.costoper3, aunque los productos estén también en 2029.
     <Fact>
     Public Sub CostoMensualPorClasificacionPromediaCompras()
         AbreEmpresaDemo()
@@ -821,6 +821,8 @@ Public Class CostosTests
                                 frm.dgvMp.Item(2, 3).Value = "4"
                                 frm.tsbAceptarSerieDev.PerformClick()
                                 Assert.Equal("Costos iniciales guardados", frm.LblInfo.Text)
+                                ' Como los deja Dist. de Gastos de enero (generaPeriodo): los productos también en 2029, sin costo.
+                                Sql("INSERT INTO tblcostoclasif (idproducto, idvalorcla, anioperiod) SELECT idproducto, idvalorcla, 2029 FROM tblcostoclasif WHERE idproducto IN (9750, 86210)")
                                 frm.ToolStripButton1.PerformClick()
                                 Espera(Function() frm.tsMenu.Enabled AndAlso Not frm.bgwProgress.IsBusy)
                                 Assert.Equal("El cálculo del costo del mes terminó", frm.LblInfo.Text)

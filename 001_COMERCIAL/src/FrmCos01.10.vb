@@ -73,7 +73,7 @@ Partial Public Class FrmCos01
                     oNodo.DefaultCellStyle.ForeColor = Color.OrangeRed
                     oNodo.DefaultCellStyle.Font = font
                 Else
-                    oNodo = dtvPlanea.Nodes.Add(dts.Rows(i).Item(0).ToString.Trim, dts.Rows(i).Item(1).ToString.Trim, dts.Rows(i).Item(2).ToString.Trim, FormatNumber(dts.Rows(i).Item(3).ToString.Trim, txtDecimal.Text, TriState.UseDefault, TriState.False, TriState.False), codigo, seccion)
+                    oNodo = dtvPlanea.Nodes.Add(dts.Rows(i).Item(0).ToString.Trim, dts.Rows(i).Item(1).ToString.Trim, dts.Rows(i).Item(5).ToString.Trim, FormatNumber(dts.Rows(i).Item(3).ToString.Trim, txtDecimal.Text, TriState.UseDefault, TriState.False, TriState.False), codigo, seccion)
                     iTotalNodos += 1
                 End If
 
@@ -116,7 +116,7 @@ Partial Public Class FrmCos01
                 oNodo.DefaultCellStyle.ForeColor = Color.OrangeRed
                 oNodo.DefaultCellStyle.Font = font
             Else
-                oNodo = nodoP.Nodes.Add(dts.Rows(i).Item(0).ToString.Trim, dts.Rows(i).Item(1).ToString.Trim, dts.Rows(i).Item(2).ToString.Trim, FormatNumber(dts.Rows(i).Item(3).ToString.Trim, txtDecimal.Text, TriState.UseDefault, TriState.False, TriState.False), codigo, seccion)
+                oNodo = nodoP.Nodes.Add(dts.Rows(i).Item(0).ToString.Trim, dts.Rows(i).Item(1).ToString.Trim, dts.Rows(i).Item(5).ToString.Trim, FormatNumber(dts.Rows(i).Item(3).ToString.Trim, txtDecimal.Text, TriState.UseDefault, TriState.False, TriState.False), codigo, seccion)
                 iTotalNodos += 1
             End If
             oNodo.ImageIndex = 1

@@ -415,11 +415,12 @@ Public Class CostosTests
     ' a 2 decimales), cada materia con su último costo (4.25 y 10.4) y el total del factor abarca los dos
     ' renglones de materia prima. 9746E01, sin entradas, se detiene: sola con un corte anterior a su inicio,
     ' aun tras 9741E01 (un renglón en cada grid), no queda en pantalla ni se exporta, y en el rango no tiene hoja.
+    ' En el árbol de 9741E01 la U. Medida de cada materia es el nombre de la unidad de su plan (no su id).
     <Fact>
     Public Sub SimuladorCalculaYExportaUnRangoDeOrdenes()
         AbreEmpresaDemo()
         Dim borra As Action = Sub()
-                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP', '9741E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9741, 9744, 9746, 9748); DELETE FROM planea_produccion WHERE orden IN (9741, 9744, 9746, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9741, 9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9741, 9748, 9749); DELETE FROM admCostosHistoricos WHERE CIDCOSTOH IN (9745, 9747)")
+                                  Sql("DELETE FROM admMovimientos WHERE CTEXTOEXTRA1 IN ('9744E01->OP', '9748E01->OP', '9741E01->OP'); DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9741, 9744, 9746, 9748); DELETE FROM planea_produccion WHERE orden IN (9741, 9744, 9746, 9748); DELETE FROM estruc_producto WHERE idprodu01 IN (9741, 9748, 9749); DELETE FROM admProductos WHERE CIDPRODUCTO IN (9741, 9748, 9749); DELETE FROM admCostosHistoricos WHERE CIDCOSTOH IN (9745, 9747); DELETE FROM admUnidadesMedidaPeso WHERE CIDUNIDAD IN (86300, 86301)")
                                   BorraEstructura()
                               End Sub
         borra()
@@ -438,6 +439,8 @@ Public Class CostosTests
         SiembraProducto(9741, "PT9741", "PRODUCTO 9741")
         Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, comp_mt, unidad, cantidad, proceso, n_optimo, lineas, rh, peso_u, peso_c, rango) VALUES ('0', 'E9741', 'PT9741', 9741, 9744, 1, '1', 1, 'P9744', 1, 1, 1, 1, 1, 0), ('E9741', 'MP9745', 'MP9745', 9745, 0, 3, '1', 0.25, 'P9744', 1, 0, 0, 0, 0, 0), ('E9741', 'EM9746', 'EM9746', 9746, 0, 6, '1', 1, 'P9744', 1, 0, 0, 0, 0, 0)")
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, idprodu01b, seccion, unidad, sufijo, cantidad, proceso, salida_act, ent_prod, mrp, cidmovim01, serie, finicial, ffinal, cancel_vir, bcierrecos, molde) VALUES (9741, 'E01', 'OP', '', '0', 'E9741', 'PT9741', 9741, 9741, 1, '1', 1, 12.5, 'P9744', 8.25, 8.25, 0, 0, '', '2030/01/02', '2030/01/04', 0, 0, '9744')")
+        Sql("INSERT INTO admUnidadesMedidaPeso (CIDUNIDAD, CNOMBREUNIDAD, CABREVIATURA) VALUES (86300, 'KILO 86300', 'K86'), (86301, 'CAJA 86301', 'C86')")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, producto, idprodu01, seccion, unidad, sufijo, cantidad, proceso, salida_act, cancel_vir, bcierrecos) VALUES (9741, 'E01', 'OP', '', 'E9741', 'MP9745', 'MP9745', 9745, 3, '86300', 1, 3.125, 'P9744', 2.0625, 0, 0), (9741, 'E01', 'OP', '', 'E9741', 'EM9746', 'EM9746', 9746, 6, '86301', 1, 12.5, 'P9744', 8.25, 0, 0)")
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CCANCELADO, CUNIDADESPENDIENTES) VALUES (9741, 2, 9741, 0, 12.5); INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CTEXTOEXTRA1) VALUES (9741, 9741, 32, 9741, 8.25, '9741E01->OP')")
         Dim avisos As New List(Of String)
         Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx"))
@@ -448,6 +451,7 @@ Public Class CostosTests
             frm.dtpFechaCorte.Value = New Date(2030, 1, 10)
             frm.TsbCalcular.PerformClick()
             Assert.Equal({1, 1, 1}, renglones(frm))
+            Assert.Equal({"KILO 86300", "CAJA 86301"}, {"MP9745", "EM9746"}.Select(Function(c) CStr(Renglon(frm.dtvPlanea, c).Cells(2).Value)).ToArray())
             frm.CmbOrdPro.SelectedIndex = frm.CmbOrdPro.FindStringExact("9746E01")
             frm.dtpFechaCorte.Value = New Date(2030, 1, 1)
             frm.TsbCalcular.PerformClick()

@@ -344,11 +344,11 @@ Partial Class FrmGen22
         Me.dgvCupones.AllowUserToAddRows = False
         Me.dgvCupones.RowHeadersVisible = False
         Me.dgvAsigna.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn6, Me.DataGridViewTextBoxColumn7, Me.DataGridViewTextBoxColumn8, Me.DataGridViewTextBoxColumn9, Me.DataGridViewTextBoxColumn10, Me.DataGridViewTextBoxColumn12, Me.DataGridViewTextBoxColumn13})
-        Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6" : Me.DataGridViewTextBoxColumn6.HeaderText = "Cupón"
-        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7" : Me.DataGridViewTextBoxColumn7.HeaderText = "Actividad"
-        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8" : Me.DataGridViewTextBoxColumn8.HeaderText = "Piezas"
-        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9" : Me.DataGridViewTextBoxColumn9.HeaderText = "Operario"
-        Me.DataGridViewTextBoxColumn10.Name = "DataGridViewTextBoxColumn10" : Me.DataGridViewTextBoxColumn10.HeaderText = "Nombre"
+        Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6" : Me.DataGridViewTextBoxColumn6.HeaderText = "Folio"
+        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7" : Me.DataGridViewTextBoxColumn7.HeaderText = "Piezas"
+        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8" : Me.DataGridViewTextBoxColumn8.HeaderText = "Operario"
+        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9" : Me.DataGridViewTextBoxColumn9.HeaderText = ""
+        Me.DataGridViewTextBoxColumn10.Name = "DataGridViewTextBoxColumn10" : Me.DataGridViewTextBoxColumn10.HeaderText = ""
         Me.DataGridViewTextBoxColumn12.Name = "DataGridViewTextBoxColumn12" : Me.DataGridViewTextBoxColumn12.HeaderText = "Ident."
         Me.DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13" : Me.DataGridViewTextBoxColumn13.HeaderText = "Id operario"
         Me.dgvAsigna.AllowUserToAddRows = False

@@ -71,7 +71,7 @@ Partial Public Class FrmCos12
                                                                     " CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,0 ident,CC.idproducto,factor,idservicio",
                                                                     "tblfactorServ FS inner join tblcostoclasif CC on FS.idprodu01=CC.idproducto inner join admClasificacionesValores CV on CC.idvalorcla=CV.CIDVALORCLASIFICACION" &
                                                                     " inner join admProductos M05 on M05.CIDPRODUCTO=CC.idproducto",
-                                                                    "where CCODIGOVALORCLASIFICACION='" & chkLisClasif.Items(iCont).ToString.Replace("'", "''") & "'and FS.idservicio in(" & strServicios & ") order by idservicio", 0).Tables(0)
+                                                                    "where CCODIGOVALORCLASIFICACION='" & chkLisClasif.Items(iCont).ToString.Replace("'", "''") & "'and FS.idservicio in(" & strServicios & ") and CC.anioperiod=" & nudAnio.Value & " order by idservicio", 0).Tables(0)
                     End If
 
                     ' The grid holds one classification at a time, and each one is saved
@@ -92,7 +92,7 @@ Partial Public Class FrmCos12
                                                                                          " inner join transacciodocto TD On (PP.orden=TD.folio And TD.concep=PP.tipodoc And TD.serie=PP.SERIEDOC)" &
                                                                                          " inner join tblcostoclasif CC On PP.idprodu01=CC.idproducto",
                                                                                          "where EP2.padre=EP1.codigo And PP.padre=EP1.codigo And EP1.idprodu01=" & tblFactClasif(iServ).Item(4) &
-                                                                                         " And EP1.padre='0' and concep='OP' and convert(date,fecha,103)  between '" & dFechaAux.ToString("yyyy-MM-dd") & "' and '" & dFchaFactor.ToString("yyyy-MM-dd") & "' group by costoper" & iNumMes & ",EP1.idprodu01", 8).Tables(0)
+                                                                                         " And EP1.padre='0' and CC.anioperiod=" & nudAnio.Value & " and concep='OP' and convert(date,fecha,103)  between '" & dFechaAux.ToString("yyyy-MM-dd") & "' and '" & dFchaFactor.ToString("yyyy-MM-dd") & "' group by costoper" & iNumMes & ",EP1.idprodu01", 8).Tables(0)
                         For iAux = 0 To tblAuxCostoComp.Rows.Count - 1
                             dCostoProdFact += CDbl(tblAuxCostoComp(iAux).Item(0))
                         Next

@@ -870,7 +870,8 @@ Public Class CostosTests
     ' Trabajo (FrmCos12, Dist. de Gastos): con la clasificación CL9751 marcada, Aceptar reparte los
     ' 500 del servicio SV9755 por factores 2 y 3 (0.4 y 0.6: 200 y 300) y los 100 del SV9756 por
     ' factores 1 y 1 (50 y 50); cada renglón queda en tblDistribucion con su servicio y el costo
-    ' unitario de su orden (100 / 10 y 50 / 5: 10). Cancelar cierra el panel y devuelve el menú.
+    ' unitario de su orden (100 / 10 y 50 / 5: 10), aunque los productos estén también en 2029.
+    ' Cancelar cierra el panel y devuelve el menú.
     <Fact>
     Public Sub DistribucionDeGastosRepartePorFactorYGuarda()
         AbreEmpresaDemo()
@@ -885,6 +886,8 @@ Public Class CostosTests
         Sql("UPDATE tblconfiguraciontk SET valor=3, descrip='nivel' WHERE ident=71 AND ctipodoc=102")
         Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='MP-9751-2_' WHERE ident=72 AND ctipodoc=102")
         Sql("INSERT INTO tblcostoclasif (idproducto, idvalorcla, anioperiod, costoper3) VALUES (9753, 9751, 2030, 0), (9757, 9751, 2030, 0), (9754, 0, 2030, 5), (9758, 0, 2030, 5)")
+        ' Como los deja Dist. de Gastos de enero (generaPeriodo): los productos también en 2029, sin costo.
+        Sql("INSERT INTO tblcostoclasif (idproducto, idvalorcla, anioperiod) SELECT idproducto, idvalorcla, 2029 FROM tblcostoclasif WHERE idproducto BETWEEN 9753 AND 9758")
         Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'PT9753', 9753), ('PT9753', 'MP9754', 9754), ('0', 'PT9757', 9757), ('PT9757', 'MP9758', 9758)")
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, ent_prod, salida_act) VALUES " &
             "(9753, '', 'OP', '', '0', 'PT9753', 9753, 10, 0), (9753, '', 'OP', '', 'PT9753', 'MP9754', 9754, 0, 20), (9757, '', 'OP', '', '0', 'PT9757', 9757, 5, 0), (9757, '', 'OP', '', 'PT9757', 'MP9758', 9758, 0, 10)")

@@ -16,12 +16,12 @@ Public Class CLSLlenaControl
         MENSAJE_ADEVERTENCIA = 1
         MENSAJE_ERROR = 2
     End Enum
-    ''' <summary>Rehace la lista de precios (lista) desde los ajustes por cliente (LISTA_v2).</summary>
+    ''' <summary>Rehace la lista de precios (lista) desde los ajustes por cliente (LISTA_v2), con los tres decimales del precio en la rejilla de Liberación (FrmVts01).</summary>
     Public Sub actualizalistap()
         Dim iClsMantto As New ClsManttoTablas
         Dim productos As String = If(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005 P ON P.CIDPRODU01 = L.CIDPRODU01", "admProductos P ON P.CIDPRODUCTO = L.CIDPRODU01")
         iClsMantto.operacion("DELETE FROM lista")
-        iClsMantto.operacion("INSERT INTO lista (cidclien01, cidprodu01, precio_m, clientepro, carta_a) SELECT L.CIDCLIEN01, L.CIDPRODU01, P.CPRECIO1 * L.descuento / 100, L.CLIENTEPRO, L.CARTA_A FROM LISTA_v2 L INNER JOIN " & productos)
+        iClsMantto.operacion("INSERT INTO lista (cidclien01, cidprodu01, precio_m, clientepro, carta_a) SELECT L.CIDCLIEN01, L.CIDPRODU01, ROUND(P.CPRECIO1 * L.descuento / 100, 3), L.CLIENTEPRO, L.CARTA_A FROM LISTA_v2 L INNER JOIN " & productos)
     End Sub
 Dim clsMiDataSet As New CLSdevuelveDts
 ''' <summary>

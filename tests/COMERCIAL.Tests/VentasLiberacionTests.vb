@@ -577,7 +577,8 @@ Public Class VentasLiberacionTests
     ' partidas sin fechas del cliente, guarda la fecha de cada partida, avisa con el código, la descripción y
     ' la cantidad de las dos, envía por correo el pase a explosión de materiales, deja cada partida en el
     ' estado 1 (tipodoc 'P', su partida, en seguimiento y en la bitácora) y quita la marca de crédito.
-    ' Antes, con el precio de la partida distinto al de la lista del cliente (90 % de 150.5), avisa y se detiene.
+    ' Antes, con el precio de las partidas (146.1656) distinto al de la lista del cliente (90 % de 150.5), avisa y se
+    ' detiene; con la lista al 97.12 % (146.1656, cuatro decimales) pasa.
     <Fact>
     Public Sub LiberacionMandaAProducirElPedido()
         AbreEmpresaDemo()
@@ -590,12 +591,13 @@ Public Class VentasLiberacionTests
         Dim avisos As New List(Of String)
         ' Antes de abrir la forma: su carga corre en su hilo sobre la misma conexión SQL que la prueba.
         Sql("INSERT INTO LISTA_v2 (CIDCLIEN01, CIDPRODU01, descuento, CARTA_A) VALUES (1, 1, 90, 1)")
+        Sql("UPDATE admMovimientos SET CPRECIO=146.1656 WHERE CIDDOCUMENTO=@p0", 9392)
         Try
             EnCulturaMx(Sub()
                 EnLaOpcion(Of FrmVts01)("M10004", avisos, Sub(frm)
                     LiberaConContrasena(frm, 9392, "tstLibera_Click", buzon)
                     Assert.Empty(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9392).Rows)
-                    Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=1 AND CIDPRODU01=1")
+                    Sql("UPDATE LISTA_v2 SET descuento=97.12 WHERE CIDCLIEN01=1 AND CIDPRODU01=1")
                     LiberaConAdmin(frm, "tstLibera_Click")
                 End Sub)
             End Sub)

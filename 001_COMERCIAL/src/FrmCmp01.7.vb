@@ -116,6 +116,7 @@ Partial Public Class FrmCmp01
                     ' The "%" suffix makes this cell text, so reading it back as a number needs
                     ' the sign removed.
                     DgvCompras(Cdescuento1.Index, j).Value = FormatNumber(dtPedido(j)("Cporcent06").ToString.Trim, OdbConnection.iDecimalesUnidades, TriState.False, TriState.UseDefault, TriState.UseDefault) & "%"
+                    DgvCompras(CporcenIva.Index, j).Value = FormatNumber(dtPedido(j)("Cporcent01").ToString.Trim, 0, TriState.True, TriState.False, TriState.True) & "%"
 
                 Next
             Else

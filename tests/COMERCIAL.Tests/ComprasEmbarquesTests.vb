@@ -247,7 +247,8 @@ Public Class ComprasEmbarquesTests
     ' el sistema administrativo con el folio que mostraba y la vuelve a mostrar, un segundo Guardar la
     ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total; con otra cantidad y una
     ' partida más, Guardar la deja sin aviso en el mismo folio (ningún documento nuevo), con las
-    ' cantidades nuevas también pendientes, y la tasa del sistema administrativo vuelve.
+    ' cantidades nuevas también pendientes y las partidas cargadas con su % de IVA y su IVA, y la tasa del
+    ' sistema administrativo vuelve.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
@@ -331,10 +332,12 @@ Public Class ComprasEmbarquesTests
                     Assert.Equal({"El documento: " & folio & " se cargo correctamente", "El documento ya ha sido guardado"}, avisos)
                 End Sub)
             Assert.Equal(1, Sql("SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341").Rows.Count)   ' ningún documento nuevo
-            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CUNIDADESPENDIENTES, M.CPRECIO FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
+            Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CUNIDADESPENDIENTES, M.CPRECIO, M.CPORCENTAJEIMPUESTO1, M.CIMPUESTO1 FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
             Assert.Equal({2.5, 7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CUNIDADES"))))   ' PT001, MP001, MP002
             Assert.Equal({2.5, 7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CUNIDADESPENDIENTES"))))   ' lo que el MRP cuenta en tránsito
             Assert.Equal({80.4, 12.3, 45.19}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CPRECIO"))))
+            Assert.Equal({16.0, 16.0, 16.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CPORCENTAJEIMPUESTO1"))))   ' las cargadas conservan su tasa
+            Assert.Equal({32.16, 14.76, 28.92}, mov.Rows.Cast(Of DataRow).Select(Function(r) Math.Round(CDbl(r("CIMPUESTO1")), 2)))
             Assert.Equal(tasa, Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0))   ' la tasa del sistema administrativo, de vuelta
         Finally
             Sql("UPDATE admParametros SET CIMPUESTO1=@p0", tasa)

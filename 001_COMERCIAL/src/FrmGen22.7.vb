@@ -178,12 +178,12 @@ Partial Public Class FrmGen22
             If e.Control = True And e.KeyCode = Keys.C Then
                 If MsgBox("Desea Cancelar el registro seleccionado", 36, Nothing) = 6 Then
                     Dim iValor As Integer = dgvAsignacion.CurrentRow.Index
-                    ' A "0" in column 5 marks a coupon not yet assigned to an operator, so it
+                    ' A "0" in column 8 marks a coupon not yet saved (assigned to an operator), so it
                     ' cannot be cancelled.
-                    If dgvAsignacion(5, iValor).Value <> "0" Then
-                        ' Cancelling only flags the capture. The row stays in the grid and is
-                        ' tinted to show its state.
-                        iClsManttoTablas.operacion("UPDATE tblcapturaoper set cancela=1 WHERE cupones=" & CLng(dgvAsignacion(6, dgvAsignacion.CurrentRow.Index).Value))
+                    If dgvAsignacion(8, iValor).Value <> "0" Then
+                        ' Cancelling only flags the capture (its ident in column 16). The row stays in the
+                        ' grid and is tinted to show its state.
+                        iClsManttoTablas.operacion("UPDATE tblcapturaoper set cancela=1 WHERE ident=" & CLng(dgvAsignacion(16, dgvAsignacion.CurrentRow.Index).Value))
                         Dim Fila As DataGridViewRow = dgvAsignacion.CurrentRow
                         Fila.DefaultCellStyle.BackColor = Color.RosyBrown
                         ' Totals are zeroed so the loop below rebuilds them from the grid rows.
@@ -194,10 +194,10 @@ Partial Public Class FrmGen22
                         For i = 0 To dgvAsignacion.RowCount - 1
                             ' For C.I. rows the minutes come from tblcupones.min_ci for the coupon
                             ' id, with 1 as the first argument.
-                            If dgvAsignacion(4, i).Value = "C.I." Then
-                                calculaValor(1, iCLSdevuelveDts.DevuelveValor("min_ci", "tblcupones", "where id=" & CLng(dgvAsignacion(1, i).Value), "I"), CInt(dgvAsignacion(3, i).Value), dgvAsignacion(0, i).Value)
+                            If dgvAsignacion(2, i).Value = "C.I." Then
+                                calculaValor(1, iCLSdevuelveDts.DevuelveValor("min_ci", "tblcupones", "where id=" & CLng(dgvAsignacion(0, i).Value), "I"), CInt(dgvAsignacion(15, i).Value), dgvAsignacion(2, i).Value)
                             Else
-                                calculaValor(dgvAsignacion(8, i).Value, dgvAsignacion(9, i).Value, CInt(dgvAsignacion(7, i).Value), dgvAsignacion(10, i).Value) 'CONTRA DE COSTO INDIRECTO
+                                calculaValor(dgvAsignacion(4, i).Value, dgvAsignacion(14, i).Value, CInt(dgvAsignacion(15, i).Value), dgvAsignacion(2, i).Value) 'CONTRA DE COSTO INDIRECTO
                             End If
                         Next
                         MsgBox("El registro se canceló de forma exitosa")
@@ -208,10 +208,10 @@ Partial Public Class FrmGen22
                 End If
             ElseIf e.KeyCode = Keys.Delete Then
                 If MsgBox("Deseas Eliminar el registro seleccionado", 36, Nothing) = 6 Then
-                    ' A "0" in column 11 means there is nothing stored, so only the grid row is
-                    ' removed.
-                    If dgvAsignacion(11, dgvAsignacion.CurrentRow.Index).Value <> "0" Then
-                        iClsManttoTablas.operacion("delete from tblcapturaoper WHERE cupones=" & CLng(dgvAsignacion(10, dgvAsignacion.CurrentRow.Index).Value))
+                    ' A "0" in column 8 means there is nothing stored, so only the grid row is
+                    ' removed; otherwise the capture of ident column 16 is deleted.
+                    If dgvAsignacion(8, dgvAsignacion.CurrentRow.Index).Value <> "0" Then
+                        iClsManttoTablas.operacion("delete from tblcapturaoper WHERE ident=" & CLng(dgvAsignacion(16, dgvAsignacion.CurrentRow.Index).Value))
                     End If
                     ' The row is removed before the totals are recomputed, so it is no longer
                     ' counted.
@@ -222,10 +222,10 @@ Partial Public Class FrmGen22
                     txtTotalMin.Text = 0
                     dTotalMinCup = 0
                     For i = 0 To dgvAsignacion.RowCount - 1
-                        If dgvAsignacion(18, i).Value = "C.I." Then
-                            calculaValor(1, iCLSdevuelveDts.DevuelveValor("min_ci", "tblcupones", "where id=" & CLng(dgvAsignacion(8, i).Value), "I"), CInt(dgvAsignacion(6, i).Value), dgvAsignacion(19, i).Value) 'CONTRA DE COSTO INDIRECTO
+                        If dgvAsignacion(2, i).Value = "C.I." Then
+                            calculaValor(1, iCLSdevuelveDts.DevuelveValor("min_ci", "tblcupones", "where id=" & CLng(dgvAsignacion(0, i).Value), "I"), CInt(dgvAsignacion(15, i).Value), dgvAsignacion(2, i).Value) 'CONTRA DE COSTO INDIRECTO
                         Else
-                            calculaValor(dgvAsignacion(13, i).Value, dgvAsignacion(11, i).Value, CInt(dgvAsignacion(14, i).Value), dgvAsignacion(12, i).Value)
+                            calculaValor(dgvAsignacion(4, i).Value, dgvAsignacion(14, i).Value, CInt(dgvAsignacion(15, i).Value), dgvAsignacion(2, i).Value)
                         End If
                     Next
                 End If
@@ -271,9 +271,9 @@ Partial Public Class FrmGen22
             dTotalMinCup = 0
             txtTotPza.Text = FormatNumber(0, iDecimalesUnidades, TriState.False, TriState.True, TriState.False)
             For i = 0 To dgvAsignacion.RowCount - 1
-                ' Only rows with 0 in column 17 feed the recomputed totals.
-                If dgvAsignacion(17, i).Value = 0 Then
-                    calculaValor(dgvAsignacion(8, i).Value, dgvAsignacion(18, i).Value, CInt(dgvAsignacion(9, i).Value), dgvAsignacion(12, i).Value.ToString.Trim)
+                ' Only rows with min_ci 0 in column 10 (not C.I.) feed the recomputed totals.
+                If dgvAsignacion(10, i).Value = 0 Then
+                    calculaValor(dgvAsignacion(4, i).Value, dgvAsignacion(14, i).Value, CInt(dgvAsignacion(15, i).Value), dgvAsignacion(2, i).Value.ToString.Trim)
                 End If
             Next
 

@@ -138,7 +138,11 @@ Public Class DestajoTests
     ' los minutos de la actividad (minu_act, que leen Nómina diaria y Eficiencias; antes 0), y otra vez
     ' los actualiza por su ident (antes: ident vacío o el código de barras); el F3
     ' del folio la vuelve a listar con cada valor bajo su encabezado, y con otros minutos de jornada
-    ' y un cupón más Grabar actualiza los dos guardados (por su ident) e inserta sólo el nuevo.
+    ' y un cupón más Grabar actualiza los dos guardados (por su ident) e inserta sólo el nuevo. Con el
+    ' folio 92419 capturando también 924101 y 924102, Ctrl+C y Supr en la rejilla (su KeyDown, con Sí)
+    ' cancelan la captura de 924102 y borran la de 924101 sólo en este folio, los totales quedan de los
+    ' otros dos, y cambiar la Hora fin los recalcula sin aviso (antes leían otras columnas: errores,
+    ' nada cancelado ni borrado, piezas en 0).
     <Fact>
     Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
         AbreEmpresaDemo()
@@ -153,7 +157,7 @@ Public Class DestajoTests
         Dim etiqueta As Boolean = Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0
         If etiqueta Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9241, 1, 'CUPON PRODUCTIVO 9241', 'CP', 110, 51)")
         Dim agregados As List(Of Integer) = SiembraMinutosDelDia(9241)
-        Dim avisos As New List(Of String)
+        Dim avisos As New List(Of String), decimales As Integer = OdbConnection.iDecimalesUnidades
         Try
             EnCulturaMx(
                 Sub()
@@ -190,18 +194,36 @@ Public Class DestajoTests
                             Llama(frm, "txtCodPrin_KeyPress", codigo, New KeyPressEventArgs(ChrW(13)))
                             Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act, minu_act, jornamin FROM tblcapturaoper WHERE cupones IN (9241, 9242, 85301) ORDER BY cupones")
+                            Assert.Equal({9241, 9242, 85301}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
+                            Assert.Equal(9241, CInt(dt.Rows(2)("idoperador")))
+                            Assert.Equal(2.5, CDbl(dt.Rows(1)("cost_act")))
+                            Assert.Equal({12.0, 12.0, 12.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("minu_act"))).ToArray())
+                            Assert.Equal({525.5, 525.5, 525.5}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("jornamin"))).ToArray())
+                            OdbConnection.iDecimalesUnidades = 1   ' el de la empresa demo (tblconfiguraciontk 26/120), como al abrirla
+                            Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, cupones, cancela) VALUES (92411, 92419, 9241, 9241, 0), (92412, 92419, 9241, 9242, 0)")
+                            Dim rejilla As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
+                            For Each tecla As Keys In {Keys.Control Or Keys.C, Keys.Delete}
+                                rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value).Trim = If(tecla = Keys.Delete, "924101", "924102")).Cells(0)
+                                Using ContestaSi(avisos)
+                                    Llama(frm, "dgvAsignacion_KeyDown", rejilla, New KeyEventArgs(tecla))
+                                End Using
+                            Next
+                            Assert.Equal(90.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' (5.5 + 2) x 12
+                            Dim capturas = Function(folio As Decimal) Sql("SELECT cupones, cancela FROM tblcapturaoper WHERE folio = @p0 ORDER BY cupones", folio).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & If(CBool(r(1)), " cancelada", "")).ToArray()
+                            Assert.Equal({"9242 cancelada", "85301"}, capturas(CDec(CType(Campo(frm, "txtFolio"), TextBox).Text)))
+                            Assert.Equal({"9241", "9242"}, capturas(92419))
+                            CType(Campo(frm, "nudHoraF"), NumericUpDown).Value = 9   ' 1:00 a 9:00
+                            Assert.Equal(7.5, CDbl(CType(Campo(frm, "txtTotPza"), TextBox).Text))
+                            Assert.Equal(90 / CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text) * 100, CDbl(CType(Campo(frm, "txtPorcenProd"), TextBox).Text), 1)
+                            Assert.Equal({"Desea Cancelar el registro seleccionado", "El registro se canceló de forma exitosa", "Deseas Eliminar el registro seleccionado"}, avisos)
                         End Sub)
                 End Sub)
-            Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act, minu_act, jornamin FROM tblcapturaoper WHERE cupones IN (9241, 9242, 85301) ORDER BY cupones")
-            Assert.Equal({9241, 9242, 85301}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
-            Assert.Equal(9241, CInt(dt.Rows(2)("idoperador")))
-            Assert.Equal(2.5, CDbl(dt.Rows(1)("cost_act")))
-            Assert.Equal({12.0, 12.0, 12.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("minu_act"))).ToArray())
-            Assert.Equal({525.5, 525.5, 525.5}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("jornamin"))).ToArray())
         Finally
             BorraCuponesEscaneados()
             If etiqueta Then Sql("DELETE FROM tblEtiqueta WHERE Id = 9241")
             BorraMinutosDelDia(9241, agregados)
+            OdbConnection.iDecimalesUnidades = decimales
         End Try
     End Sub
 

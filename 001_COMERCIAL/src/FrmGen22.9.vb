@@ -53,6 +53,7 @@ Partial Public Class FrmGen22
     End Sub
 
     Private Sub ToolStripButton15_Click(sender As Object, e As EventArgs) Handles ToolStripButton15.Click
+        cmbSemanas.DataSource = iCLSdevuelveDts.DevuelveDTS("'Semana ' + Ltrim(str(numsemana)) semana,id", "tblcalendario", "where anio=" & Now.Year, 5).Tables(0)
         ' The header and toolbar stay locked until an authorized reopen succeeds.
         pnlCerrar.Visible = True
         grbEncabezado.Enabled = False

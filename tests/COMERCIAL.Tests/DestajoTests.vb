@@ -275,6 +275,38 @@ Public Class DestajoTests
         End Try
     End Sub
 
+    ' En la forma recién abierta, Abrir semana lista las semanas (antes, vacía: Abrir daba "Incorrect
+    ' syntax near …"); la semana cerrada elegida y Abrir con la clave la vuelven 'T' y sus capturas 1.
+    <Fact>
+    Public Sub AsignacionDeCuponesAbreLaSemanaEnLaFormaRecienAbierta()
+        AbreEmpresaDemo()
+        Dim borra As Action = Sub()
+                                  Sql("DELETE FROM tblcapturaoper WHERE ident = 85111")
+                                  Sql("DELETE FROM tblcalendario WHERE id = 85111")
+                              End Sub
+        borra()
+        Sql("INSERT INTO tblcalendario (id, numsemana, diaini, diafin, anio, estado) VALUES (85111, 50, @p0, @p1, @p2, 'F')", Today.AddDays(-14), Today.AddDays(-8), Now.Year)
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idmolde, cupones, fecha, fechatra, horacap) VALUES (85111, 85111, 85111, 2, 85111, @p0, @p0, '10:00')", Today.AddDays(-10))
+        Dim avisos As New List(Of String)
+        Dim agregados As List(Of Integer) = SiembraMinutosDelDia(85111)
+        Try
+            EnCulturaMx(Sub() EnLaOpcion(Of FrmGen22)("M70002", avisos,
+                Sub(frm)
+                    Llama(frm, "ToolStripButton15_Click", frm, EventArgs.Empty)
+                    CType(Campo(frm, "cmbSemanas"), ComboBox).SelectedValue = 85111
+                    CType(Campo(frm, "rdbSemana"), RadioButton).Checked = True
+                    CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+                    Llama(frm, "ToolStripButton14_Click", frm, EventArgs.Empty)
+                End Sub))
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal("T", CStr(Sql("SELECT estado FROM tblcalendario WHERE id = 85111").Rows(0)(0)).Trim)
+            Assert.Equal(1, CInt(Sql("SELECT idmolde FROM tblcapturaoper WHERE ident = 85111").Rows(0)(0)))
+        Finally
+            borra()
+            BorraMinutosDelDia(85111, agregados)
+        End Try
+    End Sub
+
     Private Shared Sub BorraCierre()
         Sql("DELETE FROM tblcapturaoper WHERE ident IN (85101, 85102)")
         Sql("DELETE FROM tblcalendario WHERE id = 85101")

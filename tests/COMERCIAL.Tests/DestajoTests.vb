@@ -139,7 +139,8 @@ Public Class DestajoTests
     ' los actualiza por su ident (antes: ident vacío o el código de barras); el F3
     ' del folio la vuelve a listar con cada valor bajo su encabezado, y con otros minutos de jornada
     ' y un cupón más Grabar actualiza los dos guardados (por su ident) e inserta sólo el nuevo. Con el
-    ' folio 92419 capturando también 924101 y 924102, Ctrl+C y Supr en la rejilla (su KeyDown, con Sí)
+    ' folio 92419 capturando también 924101 y 924102, un clic en Fecha mov. abre el calendario con su
+    ' fecha (en Producto, nada; antes un error de conversión), Ctrl+C y Supr en la rejilla (su KeyDown, con Sí)
     ' cancelan la captura de 924102 y borran la de 924101 sólo en este folio, los totales quedan de los
     ' otros dos, y cambiar la Hora fin los recalcula sin aviso (antes leían otras columnas: errores,
     ' nada cancelado ni borrado, piezas en 0).
@@ -203,6 +204,11 @@ Public Class DestajoTests
                             OdbConnection.iDecimalesUnidades = 1   ' el de la empresa demo (tblconfiguraciontk 26/120), como al abrirla
                             Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, cupones, cancela) VALUES (92411, 92419, 9241, 9241, 0), (92412, 92419, 9241, 9242, 0)")
                             Dim rejilla As DataGridView = CType(Campo(frm, "dgvAsignacion"), DataGridView)
+                            For Each columna In {2, 11}   ' un clic en Producto no hace nada; en Fecha mov. abre el calendario
+                                rejilla.CurrentCell = rejilla(columna, 0)
+                                Llama(frm, "dgvAsignacion_CellClick", rejilla, New DataGridViewCellEventArgs(columna, 0))
+                            Next
+                            Assert.Equal(CDate(rejilla(11, 0).Value), CType(Campo(frm, "dtpFechaProd"), DateTimePicker).Value.Date)
                             For Each tecla As Keys In {Keys.Control Or Keys.C, Keys.Delete}
                                 rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value).Trim = If(tecla = Keys.Delete, "924101", "924102")).Cells(0)
                                 Using ContestaSi(avisos)

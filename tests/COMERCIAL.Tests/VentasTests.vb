@@ -356,7 +356,7 @@ Public Class VentasTests
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO, CFECHAEXTRA) VALUES (@p0, @p0, 1, 1, 1, 10, 10, 100, @p1)", folio, Today.AddDays(10))
         Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida) VALUES (@p0, 20, 'Ventas', '', '', 0)", folio)
         Sql("INSERT INTO fecha_cliente (cfolio, cidmovim01, cfechaex01, nummovfc) VALUES (@p0, @p0, @p1, 0)", folio, Today.AddDays(10))
-        Sql("INSERT INTO tblconfiguraciontk (ident, validar, ctipodoc) VALUES (15, 0, 101)")
+        If Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=15 AND ctipodoc=101").Rows.Count = 0 Then Sql("INSERT INTO tblconfiguraciontk (ident, validar, ctipodoc) VALUES (15, 0, 101)")
         Sql("INSERT INTO planea_produccion (cidmovim01, cfechaex01) VALUES (@p0, @p1)", folio, Today.AddDays(10))
     End Sub
 
@@ -367,7 +367,6 @@ Public Class VentasTests
         Sql("DELETE FROM fecha_cliente WHERE cfolio=@p0", folio)
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO=@p0", folio)
         Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", folio)
-        Sql("DELETE FROM tblconfiguraciontk WHERE ident=15 AND ctipodoc=101")
         Sql("DELETE FROM planea_produccion WHERE cidmovim01=@p0", folio)
     End Sub
 

@@ -16,9 +16,19 @@ for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
   xml=TestResults/$(basename "$dll" .dll).xml
   # a runner has 20 minutes (COMERCIAL.Tests takes about 5), as a Mono crash report can hang: timeout ends mono (SIGTERM,
   # SIGKILL 30 s later) and xvfb-run then stops its Xvfb. The runner's exit 1 means failed tests, counted below; a signal
-  # (exit 128+N), the timeout (124) or no results file fails the run, naming the assembly.
-  xvfb-run -a timeout -k 30 20m mono "$RUNNER" "$dll" -noshadow -xml "$xml"
-  rc=$?
+  # (exit 128+N), the timeout (124) or no results file fails the run, naming the assembly. Mono's System.Drawing
+  # (libgdiplus, fontconfig) can still abort now and then while it deletes a font ("free(): invalid next size" under
+  # GdipDeleteFont): a runner that did not end normally is started once more, saying so, and only that run counts.
+  for vez in 1 2; do
+    rm -f "$xml"
+    xvfb-run -a timeout -k 30 20m mono "$RUNNER" "$dll" -noshadow -xml "$xml"
+    rc=$?
+    if [ $vez = 1 ] && { [ $rc -gt 1 ] || [ ! -s "$xml" ]; }; then
+      echo "$(basename "$dll" .dll): the test runner did not end normally (exit $rc); starting it once more"
+    else
+      break
+    fi
+  done
   if [ $rc -gt 1 ] || [ ! -s "$xml" ]; then
     ROTOS+="$(basename "$dll" .dll): the test runner did not end normally (exit $rc$([ -s "$xml" ] || echo ', no results'))"$'\n'
   fi

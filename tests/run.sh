@@ -8,7 +8,7 @@ dotnet build COMERCIAL.slnx -c Debug -v q -nologo || exit 1
 # a stand-in that was already running is left running
 if ! (exec 3<>/dev/tcp/127.0.0.1/${SQLSERVER_PUERTO:-1433}) 2>/dev/null; then
   bash stubs/sqlserver/start.sh || exit 1
-  trap 'bash stubs/sqlserver/stop.sh' EXIT
+  trap 'bash stubs/sqlserver/stop.sh' EXIT; PROPIO=1
 fi
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 rm -rf TestResults; mkdir -p TestResults; ROTOS=
@@ -18,13 +18,15 @@ for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
   # SIGKILL 30 s later) and xvfb-run then stops its Xvfb. The runner's exit 1 means failed tests, counted below; a signal
   # (exit 128+N), the timeout (124) or no results file fails the run, naming the assembly. Mono's System.Drawing
   # (libgdiplus, fontconfig) can still abort now and then while it deletes a font ("free(): invalid next size" under
-  # GdipDeleteFont): a runner that did not end normally is started once more, saying so, and only that run counts.
+  # GdipDeleteFont): a runner that did not end normally is started once more, saying so, and only that run counts; a
+  # stand-in this script started gets its data loaded afresh first, as the interrupted tests left theirs behind.
   for vez in 1 2; do
     rm -f "$xml"
     xvfb-run -a timeout -k 30 20m mono "$RUNNER" "$dll" -noshadow -xml "$xml"
     rc=$?
     if [ $vez = 1 ] && { [ $rc -gt 1 ] || [ ! -s "$xml" ]; }; then
       echo "$(basename "$dll" .dll): the test runner did not end normally (exit $rc); starting it once more"
+      [ -n "${PROPIO:-}" ] && { bash stubs/sqlserver/stop.sh; rm -f stubs/sqlserver/.run/cargado; bash stubs/sqlserver/start.sh || exit 1; }
     else
       break
     fi

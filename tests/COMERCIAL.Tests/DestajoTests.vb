@@ -308,11 +308,7 @@ Public Class DestajoTests
     <Fact>
     Public Sub AsignacionDeCuponesAbreLaSemanaEnLaFormaRecienAbierta()
         AbreEmpresaDemo()
-        Dim borra As Action = Sub()
-                                  Sql("DELETE FROM tblcapturaoper WHERE ident = 85111")
-                                  Sql("DELETE FROM tblcalendario WHERE id = 85111")
-                              End Sub
-        borra()
+        BorraCierre()
         Sql("INSERT INTO tblcalendario (id, numsemana, diaini, diafin, anio, estado) VALUES (85111, 50, @p0, @p1, @p2, 'F')", Today.AddDays(-14), Today.AddDays(-8), Now.Year)
         Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idmolde, cupones, fecha, fechatra, horacap) VALUES (85111, 85111, 85111, 2, 85111, @p0, @p0, '10:00')", Today.AddDays(-10))
         Dim avisos As New List(Of String)
@@ -330,14 +326,14 @@ Public Class DestajoTests
             Assert.Equal("T", CStr(Sql("SELECT estado FROM tblcalendario WHERE id = 85111").Rows(0)(0)).Trim)
             Assert.Equal(1, CInt(Sql("SELECT idmolde FROM tblcapturaoper WHERE ident = 85111").Rows(0)(0)))
         Finally
-            borra()
+            BorraCierre()
             BorraMinutosDelDia(85111, agregados)
         End Try
     End Sub
 
     Private Shared Sub BorraCierre()
-        Sql("DELETE FROM tblcapturaoper WHERE ident IN (85101, 85102)")
-        Sql("DELETE FROM tblcalendario WHERE id = 85101")
+        Sql("DELETE FROM tblcapturaoper WHERE ident IN (85101, 85102, 85111)")
+        Sql("DELETE FROM tblcalendario WHERE id IN (85101, 85111)")
     End Sub
 
     ' Capturas propias: la orden 85201 (cliente C001) con los cupones 8520101-8520104 de la actividad

@@ -194,7 +194,7 @@ Public Class FrmGen07
           End If
         End If
 
-      Else
+      ElseIf op = 1 Then
         'editando........
         If chkDesac.Checked Then
           acceso1 = ".T."

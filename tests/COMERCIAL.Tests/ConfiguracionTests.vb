@@ -143,8 +143,9 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
-    ' Usuarios (FrmGen07) desde el menú: Nuevo, datos, el puerto tecla a tecla y SSL, Guardar: el usuario
-    ' queda en tbl00001tk de CompacWAdmin con su puerto de tres cifras y SSL.
+    ' Usuarios (FrmGen07) desde el menú: Guardar recién abierta no cambia a ningún usuario; Nuevo, datos,
+    ' el puerto tecla a tecla y SSL, Guardar: el usuario queda en tbl00001tk de CompacWAdmin con su puerto
+    ' de tres cifras y SSL.
     <Fact>
     Public Sub UsuarioNuevoDeFrmGen07SeGuardaEnTbl00001tk()
         AbreEmpresaDemo()
@@ -153,6 +154,10 @@ Public Class ConfiguracionTests
         EnLaOpcion(Of FrmGen07)("M80002", avisos,
             Sub(frm)
                 Sql("DELETE FROM tbl00001tk WHERE clave = @p0", "USRT")
+                Dim usuarios = Function() Sql("SELECT * FROM tbl00001tk ORDER BY iduser").Rows.Cast(Of DataRow).Select(Function(f) String.Join("|", f.ItemArray)).ToArray
+                Dim antes = usuarios()
+                Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+                Assert.Equal(antes, usuarios())
                 Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
                 CType(Campo(frm, "txtClave"), TextBox).Text = "USRT"
                 CType(Campo(frm, "txtNombre"), TextBox).Text = "ANA"

@@ -194,7 +194,7 @@ Partial Public Class FrmVts03
                 ' Only deliveries dated after tomorrow by the server clock can be removed. With
                 ' server date the 10th, the earliest removable date is the 12th.
                 If CType(fecha, Date) > DateAdd("d", 1, ICLSLlenaControl.FechaServer.Date) Then
-                    dgvEntregasP.Rows.RemoveAt(dgvEntregasP.CurrentCell.RowIndex)
+                    CType(dgvEntregasP.CurrentRow.DataBoundItem, DataRowView).Delete()
                 Else
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "No se puede eliminar por que la fecha de entrega parcial es menor a la actual.", CONST_preven)
                 End If

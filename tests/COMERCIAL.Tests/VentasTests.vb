@@ -397,7 +397,8 @@ Public Class VentasTests
         Assert.Equal({CStr(folio)}, CType(Campo(frm, "dgvDetallesP"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("folioD").Value)).Distinct().ToArray())
     End Sub
 
-    ' El pedido de 10 piezas se reparte en dos entregas (4 y 6) con "Crear Entrega Parcial" y "Guardar Entregas".
+    ' El pedido de 10 piezas se reparte en dos entregas (4 y 6) con "Crear Entrega Parcial" y "Guardar Entregas";
+    ' una de 2.5 creada entre ambas se quita con "Eliminar Entrega Parcial" y no vuelve con la siguiente.
     <Fact>
     Public Sub EntregasParcialesDelPedidoSeGuardanEnLaBitacora()
         AbreEmpresaDemo()
@@ -408,13 +409,19 @@ Public Class VentasTests
             EnCulturaMx(Sub()
                             Dim frm As FrmVts03 = AbreEnvios(9401)
                             Assert.Equal("10.00", CType(Campo(frm, "txtDCantSur"), TextBox).Text)
-                            For Each parte In {New With {.cant = "4", .dias = 5}, New With {.cant = "6", .dias = 12}}
+                            For Each parte In {New With {.cant = "4", .dias = 5}, New With {.cant = "2.5", .dias = 8}, New With {.cant = "6", .dias = 12}}
                                 CType(Campo(frm, "dtpDFechaEP"), DateTimePicker).Value = Today.AddDays(parte.dias)
                                 CType(Campo(frm, "txtDCantPar"), TextBox).Text = parte.cant
                                 Llama(frm, "tstCrearEP_Click", frm, EventArgs.Empty)
+                                If parte.cant = "2.5" Then
+                                    Dim entregas As DataGridView = CType(Campo(frm, "dgvEntregasP"), DataGridView)
+                                    entregas.CurrentCell = entregas.Rows(1).Cells("CANTIDAD")
+                                    Llama(frm, "tstEliminarEP_Click", frm, EventArgs.Empty)
+                                End If
                             Next
                             Llama(frm, "tstGuardarCambiosEP_Click", frm, EventArgs.Empty)
                             Espera(Function() Not CType(Campo(frm, "BackgroundWorker5"), ComponentModel.BackgroundWorker).IsBusy)
+                            Assert.Equal("Proceso terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
                             frm.Close()
                         End Sub)
             Assert.Empty(avisos)

@@ -301,12 +301,12 @@ Partial Public Class FrmRptDsj03
 
                     sCol(13) = FormatNumber(0, OdbConnection.iDecimalesUnidades)
                     ' TOTAL (13) starts at 0 for ponerCantidad to add the days to. VPM (16), the
-                    ' cost per minute, is cost_act / minutes, for example 120 / 60 = 2. The string
-                    ' operands are converted to Double, so zero minutes (always the case for
-                    ' coupon type 2 rows in AdminPAQ) gives infinity rather than an exception.
-                    sCol(16) = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                    ' cost per minute, is cost_act / minutes, for example 120 / 60 = 2. Zero minutes
+                    ' (an unproductive coupon, type 2) give VPM 0, so the day IMPORTE adds what the
+                    ' row's TOTAL IMP says (cost × 0 pieces) instead of infinity or NaN.
+                    sCol(16) = FormatNumber(If(sExist = 0, 0, dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim), OdbConnection.iDecimalesUnidades)
                     dtg(13, iRenctd).Value = FormatNumber(0, OdbConnection.iDecimalesUnidades)
-                    dtg(16, iRenctd).Value = FormatNumber(dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim, OdbConnection.iDecimalesUnidades)
+                    dtg(16, iRenctd).Value = FormatNumber(If(sExist = 0, 0, dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim), OdbConnection.iDecimalesUnidades)
                     ' Column 15 (VPP) cost: a sample row that is not coupon type 2 is divided by
                     ' iDiasAux, for example 120 / 1.2 = 100. All other rows keep cost_act as is.
                     If dt.AsEnumerable()(Fila)(9).ToString.Trim = 1 Then

@@ -381,20 +381,24 @@ Public Class ReportesTests
     ' actividad a 4 por pieza de 2 minutos, sin decimales (como viene la empresa): 9571 con 10 piezas
     ' el martes y 4 el jueves, 9572 con 6 el miércoles. Cada día lleva sus minutos (piezas × 2) y el
     ' renglón IMPORTE piezas × 4 por día (antes los valores iban a columnas de otro diseño y paraba en
-    ' CDbl("CORTAR"); un día en cero daba "" y CDbl("")).
+    ' CDbl("CORTAR"); un día en cero daba "" y CDbl("")). Un cupón improductivo (tipo 2, 25 minutos,
+    ' 0 piezas, captura en 0 minutos) de 9572 el viernes da VPM 0 y no cambia su IMPORTE (antes
+    ' VPM "Infinito", IMPORTE "Infinito" y NaN).
     <Fact>
     Public Sub NominaDiariaDeDosOperariosDaPiezasPorCostoCadaDia()
         AbreEmpresaDemo()
         OdbConnection.iDecimalesUnidades = 0   ' de la configuración (FrmGen08)
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9570, 'P9570', 'PROCESO 9570')")
         Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper) VALUES (9571, '9571', 'OPERARIO 9571'), (9572, '9572', 'OPERARIO 9572')")
-        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9573, 'ACT9573', 'CORTAR', 4, 2, 1, '9570')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9573, 'ACT9573', 'CORTAR', 4, 2, 1, '9570'), (9579, 'ACT9579', 'LIMPIAR', 3, 0, 2, '9570')")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9574, '0', 'C9574', 9574, 'A01', 'OP', '', 1)")
         Sql("INSERT INTO transacciodocto (iddocto, folio, concep, muestra) VALUES (9575, 9574, 'OP', 0)")
         For Each c As Object() In {New Object() {9576, 9571, 10, New Date(2020, 3, 3)}, New Object() {9577, 9571, 4, New Date(2020, 3, 5)}, New Object() {9578, 9572, 6, New Date(2020, 3, 4)}}
             Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon, min_ci) VALUES (@p0, 9574, 1, 9573, @p2, 1, 0)", c)
             Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (@p0, @p0, @p1, 9573, @p0, @p3, @p3, '10:00', 0, 4, 2, 480, 60)", c)
         Next
+        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon, min_ci) VALUES (9579, 9574, 1, 9579, 0, 2, 25)")
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9579, 9579, 9572, 9579, 9579, '2020-03-06', '2020-03-06', '10:00', 0, 3, 0, 480, 60)")
         Dim avisos As New List(Of String)
         Dim inicio As Date = Now.AddSeconds(-1)
         Try
@@ -420,16 +424,19 @@ Public Class ReportesTests
             Dim op1 = filas.Single(Function(r) r.Cell(3).GetString() = "OPERARIO 9571")
             Assert.Equal({0.0, 20, 0, 8, 0, 0, 0}, dias(op1))
             Assert.Equal({28.0, 14, 2, 56}, Enumerable.Range(15, 4).Select(Function(c) op1.Cell(c).GetDouble()))
-            Assert.Equal({0.0, 0, 12, 0, 0, 0, 0}, dias(filas.Single(Function(r) r.Cell(3).GetString() = "OPERARIO 9572")))
+            Assert.Equal({0.0, 0, 12, 0, 0, 0, 0}, dias(filas.First(Function(r) r.Cell(3).GetString() = "OPERARIO 9572")))
             Dim importes = filas.Where(Function(r) r.Cell(6).GetString() = "IMPORTE").ToList()
             Assert.Equal({0.0, 40, 0, 16, 0, 0, 0}, dias(importes(0)))
             Assert.Equal({0.0, 0, 24, 0, 0, 0, 0}, dias(importes(1)))
+            Dim limpiar = filas.Single(Function(r) r.Cell(5).GetString() = "LIMPIAR")
+            Assert.Equal({0.0, 0, 0, 0, 25, 0, 0}, dias(limpiar))
+            Assert.Equal({25.0, 0, 0, 0}, Enumerable.Range(15, 4).Select(Function(c) limpiar.Cell(c).GetDouble()))
         Finally
-            Sql("DELETE FROM tblcapturaoper WHERE ident BETWEEN 9576 AND 9578")
-            Sql("DELETE FROM tblcupones WHERE id BETWEEN 9576 AND 9578")
+            Sql("DELETE FROM tblcapturaoper WHERE ident BETWEEN 9576 AND 9579")
+            Sql("DELETE FROM tblcupones WHERE id BETWEEN 9576 AND 9579")
             Sql("DELETE FROM transacciodocto WHERE iddocto = 9575")
             Sql("DELETE FROM planea_produccion WHERE ident = 9574")
-            Sql("DELETE FROM tblactividades WHERE idactivid = 9573")
+            Sql("DELETE FROM tblactividades WHERE idactivid IN (9573, 9579)")
             Sql("DELETE FROM tbloperarios WHERE idoperario IN (9571, 9572)")
             Sql("DELETE FROM procesos WHERE id_pross = 9570")
         End Try

@@ -4,8 +4,8 @@ Partial Public Class FrmCmp01
 
     ''' <summary>
     ''' Recomputes one row's net, discount, tax and total, then re-adds every row into the footer
-    ''' boxes. With quantity 2, price 50, discount "10%" and iva 16: net 100, discount 10, tax (100
-    ''' - 10) * 0.16 = 14.4, total 104.4.
+    ''' boxes. With quantity 2, price 50, discount "10%" and the row's "% IVA" "16%": net 100, discount
+    ''' 10, tax (100 - 10) * 0.16 = 14.4, total 104.4.
     ''' </summary>
     Private Sub calculo(ByVal r1 As Integer)
         Dim sPrecioDisctr As String
@@ -17,7 +17,7 @@ Partial Public Class FrmCmp01
         ' number.
         descuento = Mid(DgvCompras.Item(Cdescuento1.Index, r1).Value, 1, Len(DgvCompras.Item(Cdescuento1.Index, r1).Value) - 1)
         DgvCompras.Item(Cdescuento2.Index, r1).Value = FormatNumber((descuento / 100) * CDbl(DgvCompras.Item("Cneto", r1).Value), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
-        DgvCompras.Item(CIva.Index, r1).Value = FormatNumber(((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) * (iva / 100)), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
+        DgvCompras.Item(CIva.Index, r1).Value = FormatNumber(((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) * (Val(DgvCompras.Item(CporcenIva.Index, r1).Value) / 100)), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
         DgvCompras.Item(Ctotal.Index, r1).Value = FormatNumber((CDbl(DgvCompras.Item("Cneto", r1).Value) - CDbl(DgvCompras.Item(Cdescuento2.Index, r1).Value)) + CDbl(DgvCompras.Item("CIva", r1).Value), OdbConnection.iDecimalesPrecioVenta, vbFalse, vbFalse, vbFalse)
         ' The footer totals start from zero so each call reflects every row, not just the edited
         ' one.

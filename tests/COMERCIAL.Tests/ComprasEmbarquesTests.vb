@@ -248,7 +248,8 @@ Public Class ComprasEmbarquesTests
     ' rechaza, y el folio tecleado la abre de nuevo con sus precios y su total; con otra cantidad y una
     ' partida más, Guardar la deja sin aviso en el mismo folio (ningún documento nuevo), con las
     ' cantidades nuevas también pendientes y las partidas cargadas con su % de IVA y su IVA, y la tasa del
-    ' sistema administrativo vuelve.
+    ' sistema administrativo vuelve. Cada partida lleva el IVA de la tasa de su producto (MP002 al 8 %),
+    ' también la primera editada tras escoger MP002, y el IVA y el total guardados son la suma de las partidas.
     <Fact>
     Public Sub OrdenDeCompraCapturadaConDosPartidasSeGuarda()
         AbreEmpresaDemo()
@@ -256,6 +257,9 @@ Public Class ComprasEmbarquesTests
         Sql("INSERT INTO admClientes (CIDCLIENTEPROVEEDOR, CCODIGOCLIENTE, CRAZONSOCIAL, CRFC, CTIPOCLIENTE, CESTATUS, CIDMONEDA, CIDMONEDA2, CDESCUENTOMOVTO) VALUES (9341,'PRV9341','FERRETERA 9341','FER010101AAA',3,1,1,1,0)")
         Sql("INSERT INTO admPreciosCompra (CIDPRODUCTO, CIDPROVEEDOR, CPRECIOCOMPRA) VALUES (3, 9341, 45.19)")
         Dim decimales As Integer = OdbConnection.iDecimalesUnidades, tasa As Object = Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0)
+        Dim formula As Object = Sql("SELECT CIDFORMULAPORCIMPUESTO1 FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=2").Rows(0)(0)
+        Sql("UPDATE admConceptos SET CIDFORMULAPORCIMPUESTO1=21 WHERE CIDCONCEPTODOCUMENTO=2")   ' la tasa del producto
+        Sql("UPDATE admProductos SET CIMPUESTO1=8 WHERE CIDPRODUCTO=3")   ' MP002
         OdbConnection.iDecimalesUnidades = 1
         Dim avisos As New List(Of String)
         Dim folio As String = ""
@@ -288,14 +292,15 @@ Public Class ComprasEmbarquesTests
                     compras.CurrentCell = compras.Item("Ccantidad", 0)   ' Tab desde el almacén de la primera partida
                     Llama(frm, "DgvCompras_KeyUp", compras, New KeyEventArgs(Keys.Tab))
                     escribe("Ccantidad", 0, "10.5")
-                    escribe("CIva", 1, "16")
+                    Assert.Equal(20.66, CDbl(compras.Item("CIva", 0).Value))   ' al 16 % de MP001, no al 8 % de MP002
+                    escribe("CIva", 1, "14.46")
                     compras.CurrentCell = Nothing
                     Llama(frm, "DgvCompras_KeyUp", compras, New KeyEventArgs(Keys.Tab))
                     Assert.Empty(avisos)
                     Assert.Equal(129.15, CDbl(compras.Item("Cneto", 0).Value))
                     Assert.Equal(309.91, CDbl(CType(Campo(frm, "txtSub"), TextBox).Text))
                     Dim total As TextBox = CType(Campo(frm, "txtTotal"), TextBox), etiqueta As Label = CType(Campo(frm, "Label17"), Label)
-                    Assert.Equal(325.91, CDbl(total.Text))
+                    Assert.Equal(345.03, CDbl(total.Text))
                     Assert.DoesNotContain(total.Parent.Controls.Cast(Of Control).TakeWhile(Function(o) o IsNot total), Function(o) o.Visible AndAlso o.Bounds.IntersectsWith(total.Bounds))
                     Assert.True(etiqueta.Top < total.Bottom AndAlso total.Top < etiqueta.Bottom AndAlso Not etiqueta.Bounds.IntersectsWith(CType(Campo(frm, "Label19"), Label).Bounds))
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
@@ -304,7 +309,7 @@ Public Class ComprasEmbarquesTests
                     Assert.Equal({"El documento: " & folio & " se cargo correctamente"}, avisos)
                     Assert.Equal("PRV9341", CType(Campo(frm, "TxtCodigo"), TextBox).Text)   ' la órden guardada, otra vez en pantalla
                     Dim doc As DataRow = Sql("SELECT CIMPUESTO1, CTOTAL FROM admDocumentos WHERE CIDCONCEPTODOCUMENTO=17 AND CIDCLIENTEPROVEEDOR=9341 AND CFOLIO=@p0", CDbl(folio)).Rows(0)
-                    Assert.Equal({16.0, 325.91}, {CDbl(doc("CIMPUESTO1")), CDbl(doc("CTOTAL"))})
+                    Assert.Equal({35.12, 345.03}, {CDbl(doc("CIMPUESTO1")), CDbl(doc("CTOTAL"))})
                     Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
                     Pausa(0.5)
                     Assert.Equal("El documento ya ha sido guardado", avisos.Last())
@@ -317,7 +322,7 @@ Public Class ComprasEmbarquesTests
                     Assert.Equal("FERRETERA 9341", CType(Campo(frm, "TxtNombre"), TextBox).Text)
                     Assert.Equal({"MP001", "MP002"}, compras.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Ccodigo").Value)).Where(Function(c) c <> "").OrderBy(Function(c) c).ToArray())
                     Assert.Equal(14.5, CDbl(CType(Campo(frm, "txtTotalProd"), TextBox).Text))
-                    Assert.Equal(325.91, CDbl(total.Text))
+                    Assert.Equal(345.03, CDbl(total.Text))
                     Assert.Equal("45.19", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP002").Cells("Cprecio").Value)
                     ' la reabierta con otra cantidad y una partida más se guarda sin aviso en su mismo folio
                     escribe("Ccantidad", compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Ccodigo").Value) = "MP001").Index, "7.5")
@@ -331,16 +336,20 @@ Public Class ComprasEmbarquesTests
                     Espera(Function() Not lector.IsBusy)
                     Assert.Equal({"El documento: " & folio & " se cargo correctamente", "El documento ya ha sido guardado"}, avisos)
                 End Sub)
-            Assert.Equal(1, Sql("SELECT CIDDOCUMENTO FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341").Rows.Count)   ' ningún documento nuevo
+            Dim docs As DataTable = Sql("SELECT CIMPUESTO1, CTOTAL FROM admDocumentos WHERE CIDCLIENTEPROVEEDOR=9341")
+            Assert.Equal(1, docs.Rows.Count)   ' ningún documento nuevo
+            Assert.Equal({61.38, 535.39}, {CDbl(docs.Rows(0)("CIMPUESTO1")), CDbl(docs.Rows(0)("CTOTAL"))})   ' la suma de sus partidas
             Dim mov As DataTable = Sql("SELECT M.CIDPRODUCTO, M.CUNIDADES, M.CUNIDADESPENDIENTES, M.CPRECIO, M.CPORCENTAJEIMPUESTO1, M.CIMPUESTO1 FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO WHERE D.CIDCONCEPTODOCUMENTO=17 AND D.CIDCLIENTEPROVEEDOR=9341 AND D.CFOLIO=@p0 ORDER BY M.CIDPRODUCTO", CDbl(folio))
             Assert.Equal({2.5, 7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CUNIDADES"))))   ' PT001, MP001, MP002
             Assert.Equal({2.5, 7.5, 4.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CUNIDADESPENDIENTES"))))   ' lo que el MRP cuenta en tránsito
             Assert.Equal({80.4, 12.3, 45.19}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CPRECIO"))))
-            Assert.Equal({16.0, 16.0, 16.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CPORCENTAJEIMPUESTO1"))))   ' las cargadas conservan su tasa
-            Assert.Equal({32.16, 14.76, 28.92}, mov.Rows.Cast(Of DataRow).Select(Function(r) Math.Round(CDbl(r("CIMPUESTO1")), 2)))
+            Assert.Equal({16.0, 16.0, 8.0}, mov.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("CPORCENTAJEIMPUESTO1"))))   ' las cargadas conservan su tasa
+            Assert.Equal({32.16, 14.76, 14.46}, mov.Rows.Cast(Of DataRow).Select(Function(r) Math.Round(CDbl(r("CIMPUESTO1")), 2)))
             Assert.Equal(tasa, Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0))   ' la tasa del sistema administrativo, de vuelta
         Finally
             Sql("UPDATE admParametros SET CIMPUESTO1=@p0", tasa)
+            Sql("UPDATE admConceptos SET CIDFORMULAPORCIMPUESTO1=@p0 WHERE CIDCONCEPTODOCUMENTO=2", formula)
+            Sql("UPDATE admProductos SET CIMPUESTO1=16 WHERE CIDPRODUCTO=3")
             OdbConnection.iDecimalesUnidades = decimales
             BorraOrdenManual()
         End Try

@@ -257,7 +257,7 @@ Public Class ComprasEmbarquesTests
         Sql("INSERT INTO admClientes (CIDCLIENTEPROVEEDOR, CCODIGOCLIENTE, CRAZONSOCIAL, CRFC, CTIPOCLIENTE, CESTATUS, CIDMONEDA, CIDMONEDA2, CDESCUENTOMOVTO) VALUES (9341,'PRV9341','FERRETERA 9341','FER010101AAA',3,1,1,1,0)")
         Sql("INSERT INTO admPreciosCompra (CIDPRODUCTO, CIDPROVEEDOR, CPRECIOCOMPRA) VALUES (3, 9341, 45.19)")
         Dim decimales As Integer = OdbConnection.iDecimalesUnidades, tasa As Object = Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0)
-        Dim formula As Object = Sql("SELECT CIDFORMULAPORCIMPUESTO1 FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=2").Rows(0)(0)
+        Dim formula As Object = Sql("SELECT CIDFORMULAPORCIMPUESTO1 FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=2").Rows(0)(0), tasaMp002 As Object = Sql("SELECT CIMPUESTO1 FROM admProductos WHERE CIDPRODUCTO=3").Rows(0)(0)
         Sql("UPDATE admConceptos SET CIDFORMULAPORCIMPUESTO1=21 WHERE CIDCONCEPTODOCUMENTO=2")   ' la tasa del producto
         Sql("UPDATE admProductos SET CIMPUESTO1=8 WHERE CIDPRODUCTO=3")   ' MP002
         OdbConnection.iDecimalesUnidades = 1
@@ -349,7 +349,7 @@ Public Class ComprasEmbarquesTests
         Finally
             Sql("UPDATE admParametros SET CIMPUESTO1=@p0", tasa)
             Sql("UPDATE admConceptos SET CIDFORMULAPORCIMPUESTO1=@p0 WHERE CIDCONCEPTODOCUMENTO=2", formula)
-            Sql("UPDATE admProductos SET CIMPUESTO1=16 WHERE CIDPRODUCTO=3")
+            Sql("UPDATE admProductos SET CIMPUESTO1=@p0 WHERE CIDPRODUCTO=3", tasaMp002)
             OdbConnection.iDecimalesUnidades = decimales
             BorraOrdenManual()
         End Try

@@ -306,7 +306,7 @@ Partial Public Class FrmRptDsj03
                     ' row's TOTAL IMP says (cost × 0 pieces) instead of infinity or NaN.
                     sCol(16) = FormatNumber(If(sExist = 0, 0, dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim), OdbConnection.iDecimalesUnidades)
                     dtg(13, iRenctd).Value = FormatNumber(0, OdbConnection.iDecimalesUnidades)
-                    dtg(16, iRenctd).Value = FormatNumber(If(sExist = 0, 0, dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim), OdbConnection.iDecimalesUnidades)
+                    dtg(16, iRenctd).Value = sCol(16)
                     ' Column 15 (VPP) cost: a sample row that is not coupon type 2 is divided by
                     ' iDiasAux, for example 120 / 1.2 = 100. All other rows keep cost_act as is.
                     If dt.AsEnumerable()(Fila)(9).ToString.Trim = 1 Then

@@ -272,9 +272,15 @@ namespace Microsoft.Office.Interop.Excel
             return Ws.MergedRanges.Where(m => m.Intersects(propio)).ToArray();
         }
 
-        // As in Excel, merging over merged cells makes one merge of the whole area.
+        // As in Excel, merging over merged cells makes one merge of the whole area; with Across,
+        // each row of the range is merged on its own.
         public void Merge(object Across = null)
         {
+            if (Convert.ToBoolean(Across))
+            {
+                for (int f = F1; f <= F2; f++) new Range(Hoja, f, C1, f, C2, tipo).Merge();
+                return;
+            }
             if (F1 == F2 && C1 == C2) return;
             foreach (IXLRange m in Solapados()) m.Unmerge();
             Xl.Merge();

@@ -383,7 +383,8 @@ Public Class ReportesTests
     ' renglón IMPORTE piezas × 4 por día (antes los valores iban a columnas de otro diseño y paraba en
     ' CDbl("CORTAR"); un día en cero daba "" y CDbl("")). Un cupón improductivo (tipo 2, 25 minutos,
     ' 0 piezas, captura en 0 minutos) de 9572 el viernes da VPM 0 y no cambia su IMPORTE (antes
-    ' VPM "Infinito", IMPORTE "Infinito" y NaN).
+    ' VPM "Infinito", IMPORTE "Infinito" y NaN). A4 lleva la fecha de impresión y A5 el periodo, con los
+    ' renglones 3 a 6 unidos cada uno por sí (Merge(True); antes una sola unión A3:S6 los tapaba).
     <Fact>
     Public Sub NominaDiariaDeDosOperariosDaPiezasPorCostoCadaDia()
         AbreEmpresaDemo()
@@ -419,6 +420,9 @@ Public Class ReportesTests
             End Using
             Assert.Empty(avisos)
             Dim hoja = LibrosDesde(inicio).Select(Function(l) l.Worksheets.First()).Single(Function(h) h.CellsUsed().Any(Function(c) c.GetString() = "OPERARIO 9571"))
+            Assert.StartsWith("Fecha de impresión de Reporte:", hoja.Cell(4, 1).GetString())
+            Assert.StartsWith("Periodo del", hoja.Cell(5, 1).GetString())
+            Assert.Equal({"A3:S3", "A4:S4", "A5:S5", "A6:S6"}, Enumerable.Range(3, 4).Select(Function(f) hoja.Cell(f, 1).MergedRange().RangeAddress.ToStringRelative()))
             Dim filas = hoja.RowsUsed().ToList()
             Dim dias = Function(r As ClosedXML.Excel.IXLRow) Enumerable.Range(8, 7).Select(Function(c) r.Cell(c).GetDouble())
             Dim op1 = filas.Single(Function(r) r.Cell(3).GetString() = "OPERARIO 9571")

@@ -117,9 +117,9 @@ Partial Public Class FrmGen22
                                 picCodigo.Image = Img
 
                                 ' Column 0 is the product code. A coupon passes its pieces and the
-                                ' activity's minutes per piece; C.I. coupons pass 1 and the activity code.
+                                ' activity's minutes per piece; C.I. coupons pass 1 and the coupon's min_ci.
                                 If dtPro.Rows(0).Item(0).ToString().Trim() = "C.I." Then
-                                    calculaValor(1, dtPro.Rows(0).Item("codactiv"), CInt(dtPro.Rows(0).Item("orden")), dtPro.Rows(0).Item("Ord_prod").ToString().Trim())
+                                    calculaValor(1, dtPro.Rows(0).Item("min_ci"), CInt(dtPro.Rows(0).Item("orden")), dtPro.Rows(0).Item("Ord_prod").ToString().Trim())
                                 Else
                                     calculaValor(dtPro.Rows(0).Item("Num_piezas"), dtPro.Rows(0).Item("minactiv"), CInt(dtPro.Rows(0).Item("orden")), dtPro.Rows(0).Item("Ord_prod").ToString().Trim())
                                 End If

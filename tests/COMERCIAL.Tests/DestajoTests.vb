@@ -143,18 +143,20 @@ Public Class DestajoTests
     ' fecha (en Producto, nada; antes un error de conversión), Ctrl+C y Supr en la rejilla (su KeyDown, con Sí)
     ' cancelan la captura de 924102 y borran la de 924101 sólo en este folio, los totales quedan de los
     ' otros dos, y cambiar la Hora fin los recalcula sin aviso (antes leían otras columnas: errores,
-    ' nada cancelado ni borrado, piezas en 0).
+    ' nada cancelado ni borrado, piezas en 0). Un cupón improductivo del producto "C.I." suma 1 x su
+    ' min_ci y Grabar lo guarda junto al productivo (antes: "Conversion from string "AI9242"…", sin renglón).
     <Fact>
     Public Sub AsignacionDeCuponesGrabaLosCuponesEscaneados()
         AbreEmpresaDemo()
         BorraCuponesEscaneados()
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9241, 'P9241', 'PROCESO 9241')")
-        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9241, 'A9241', 'CORTE 9241', 2.5, 12, 1, 9241)")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9241, 'A9241', 'CORTE 9241', 2.5, 12, 1, 9241), (9242, 'AI9242', 'LIMPIEZA 9242', 1, 0, 2, 9241)")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9243, 'C.I.', 'COSTO INDIRECTO 9243')")
         Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper, idproces) VALUES (9241, 'OP9241', 'OPERARIO 9241', 9241)")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, idprodu01, seccion, cantidad, producir, orden, folio, cnombrep01, cancel_vir, bcierrecos, seriedoc, tipodoc) VALUES (9241, '0', 'MP001', 2, 1, 20, 20, 9241, 'A01', 'MATERIA PRIMA UNO', 0, 0, '', 'OP')")
         Sql("INSERT INTO transacciodocto (folio, concep, serie, muestra) VALUES (9241, 'OP', '', 0)")
         Sql("INSERT INTO tblCupones (Id, Id_docto, Id_prod, Id_act, Num_bulto, Num_piezas, Total_bult, Total_prod, Cod_barra, Fecha_crea, Id_user, Impreso, Estatus, Tipo_cupon, Id_ConImp, Min_CI, Id_proceso) " &
-            "VALUES (9241, 9241, 2, 9241, 1, 10, 2, 15.5, '924101', @p0, 1, 0, 1, 1, 0, 0, 9241), (9242, 9241, 2, 9241, 2, 5.5, 2, 15.5, '924102', @p0, 1, 0, 1, 1, 0, 0, 9241), (85301, 9241, 2, 9241, 3, 2, 3, 17.5, '853011', @p0, 1, 0, 1, 1, 0, 0, 9241)", Today)
+            "VALUES (9241, 9241, 2, 9241, 1, 10, 2, 15.5, '924101', @p0, 1, 0, 1, 1, 0, 0, 9241), (9242, 9241, 2, 9241, 2, 5.5, 2, 15.5, '924102', @p0, 1, 0, 1, 1, 0, 0, 9241), (85301, 9241, 2, 9241, 3, 2, 3, 17.5, '853011', @p0, 1, 0, 1, 1, 0, 0, 9241), (9243, 9241, 9243, 9242, 1, 0, 1, 0, '924103', @p0, 1, 0, 1, 2, 0, 17, 9241)", Today)
         Dim etiqueta As Boolean = Sql("SELECT Id FROM tblEtiqueta WHERE Tipo = 1").Rows.Count = 0
         If etiqueta Then Sql("INSERT INTO tblEtiqueta (Id, Tipo, Descrip, Abrevia, Ancho, Alto) VALUES (9241, 1, 'CUPON PRODUCTIVO 9241', 'CP', 110, 51)")
         Dim agregados As List(Of Integer) = SiembraMinutosDelDia(9241)
@@ -223,6 +225,15 @@ Public Class DestajoTests
                             Assert.Equal(7.5, CDbl(CType(Campo(frm, "txtTotPza"), TextBox).Text))
                             Assert.Equal(90 / CDbl(CType(Campo(frm, "txtTotalJor"), TextBox).Text) * 100, CDbl(CType(Campo(frm, "txtPorcenProd"), TextBox).Text), 1)
                             Assert.Equal({"Desea Cancelar el registro seleccionado", "El registro se canceló de forma exitosa", "Deseas Eliminar el registro seleccionado"}, avisos)
+                            avisos.Clear()
+                            codigo.Text = "924103"   ' el cupón C.I.: 1 x min_ci 17
+                            Llama(frm, "txtCodPrin_KeyPress", codigo, New KeyPressEventArgs(ChrW(13)))
+                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                            Assert.Equal({"C.I.", "17"}, {2, 10}.Select(Function(c) CStr(rejilla(c, rejilla.Rows.Count - 1).Value).Trim).ToArray())
+                            Assert.Equal(107.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' 90 + 17
+                            Assert.Equal({"9242 cancelada", "9243", "85301"}, capturas(CDec(CType(Campo(frm, "txtFolio"), TextBox).Text)))
+                            Assert.Equal(17.0, CDbl(Sql("SELECT minu_act FROM tblcapturaoper WHERE cupones = 9243").Rows(0)(0)))
                         End Sub)
                 End Sub)
         Finally
@@ -234,12 +245,13 @@ Public Class DestajoTests
     End Sub
 
     Private Shared Sub BorraCuponesEscaneados()
-        Sql("DELETE FROM tblcapturaoper WHERE cupones IN (9241, 9242, 85301)")
-        Sql("DELETE FROM tblCupones WHERE Id IN (9241, 9242, 85301)")
+        Sql("DELETE FROM tblcapturaoper WHERE cupones IN (9241, 9242, 9243, 85301)")
+        Sql("DELETE FROM tblCupones WHERE Id IN (9241, 9242, 9243, 85301)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9243")
         Sql("DELETE FROM transacciodocto WHERE folio = 9241 AND concep = 'OP'")
         Sql("DELETE FROM planea_produccion WHERE ident = 9241")
         Sql("DELETE FROM tbloperarios WHERE idoperario = 9241")
-        Sql("DELETE FROM tblactividades WHERE idactivid = 9241")
+        Sql("DELETE FROM tblactividades WHERE idactivid IN (9241, 9242)")
         Sql("DELETE FROM procesos WHERE id_pross = 9241")
     End Sub
 

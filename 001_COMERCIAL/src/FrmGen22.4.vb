@@ -105,8 +105,8 @@ Partial Public Class FrmGen22
                         dgvAsignacion.Rows(i).DefaultCellStyle.BackColor = Color.RosyBrown
                     End If
 
-                    ' Coupons marked "C.I." count as one piece of their minutes; others as their pieces.
-                    If dtsCupones(i).Item("Abrevia").ToString.Trim = "C.I." Then
+                    ' Coupons whose product code (column 2) is "C.I." count as one piece of their minutes; others as their pieces.
+                    If dtsCupones(i).Item("CCODIGOPRODUCTO").ToString.Trim = "C.I." Then
                         calculaValor(1, dtsCupones(i).Item("minu_act"), dtsCupones(i).Item("orden"), dtsCupones(i).Item("codactiv").ToString.Trim)
                     Else
                         calculaValor(dtsCupones(i).Item("Num_piezas"), dtsCupones(i).Item("minu_act"), dtsCupones(i).Item("orden"), dtsCupones(i).Item("codactiv").ToString.Trim)

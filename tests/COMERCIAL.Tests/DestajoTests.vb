@@ -234,6 +234,20 @@ Public Class DestajoTests
                             Assert.Equal(107.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' 90 + 17
                             Assert.Equal({"9242 cancelada", "9243", "85301"}, capturas(CDec(CType(Campo(frm, "txtFolio"), TextBox).Text)))
                             Assert.Equal(17.0, CDbl(Sql("SELECT minu_act FROM tblcapturaoper WHERE cupones = 9243").Rows(0)(0)))
+                            ' Nuevo y el F3 del folio lo vuelven a abrir con los totales de la captura, los guardados
+                            ' (antes el C.I. contaba 0 x 17: 90 min y 7.5 piezas).
+                            Dim totales As Func(Of Double()) = Function() {"txtTotalMin", "txtPorcenProd", "txtTotPza"}.Select(Function(c) CDbl(CType(Campo(frm, c), TextBox).Text)).ToArray()
+                            Dim guardado As DataRow = Sql("SELECT porceprod, totalpza FROM tblcapturaoper WHERE cupones = 9243").Rows(0)
+                            Assert.Equal({107.0, CDbl(guardado("porceprod")), 8.5}, totales())
+                            Assert.Equal(8.5, CDbl(guardado("totalpza")))
+                            Dim folioGrabado As String = CType(Campo(frm, "txtFolio"), TextBox).Text
+                            Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
+                            Using EligeEnBusqueda(folioGrabado, avisos)
+                                Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                            End Using
+                            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+                            Assert.Equal(3, rejilla.Rows.Count)
+                            Assert.Equal({107.0, CDbl(guardado("porceprod")), CDbl(guardado("totalpza"))}, totales())
                         End Sub)
                 End Sub)
         Finally

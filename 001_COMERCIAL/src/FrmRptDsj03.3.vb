@@ -99,8 +99,9 @@ Partial Public Class FrmRptDsj03
                 dt = devuelveDts("OP.codoper,OP.nomoper,'' fecha,ACT.codactiv,ACT.nomactiv,CA.cost_act,IIF(TD.MUESTRA=1,IIF(CU.Tipo_cupon=2,0,IIF(CA.minu_act=0,sum(CU.min_ci),ROUND(CA.minu_act," & OdbConnection.iDecimalesUnidades & "))*" & iDiasAux & "),IIF(CU.Tipo_cupon=2,0,IIF(CA.minu_act=0,sum(CU.min_ci),ROUND(CA.minu_act," & OdbConnection.iDecimalesUnidades & ")))) MINACTIV,1 total,1 jornada,TD.MUESTRA,ACT.idactivid,CA.idoperador,CU.Tipo_cupon", "tblcapturaoper CA inner join tbloperarios OP on CA.idoperador=OP.idoperario inner join tblCupones CU on CA.cupones=CU.Id inner join tblActividades ACT on CU.Id_act=ACT.idactivid inner join planea_produccion PP on CU.Id_docto=PP.ident inner join transacciodocto TD on PP.orden=TD.folio", sWhere & " group by OP.codoper,OP.nomoper,CA.cost_act,CA.minu_act,CA.idoperador,codactiv,nomactiv,idactivid order by OP.codoper,ACT.idactivid").Tables(0)
             Else
                 ' This branch fixes MUESTRA and Tipo_cupon at 0, so the sample and coupon-type
-                ' rules below never apply to its rows.
-                dt = devuelveDts("OP.codoper,OP.nomoper,'' fecha,codactiv,nomactiv,CA.cost_act,CA.minu_act,1 total,1 jornada,0 MUESTRA,idactivid,CA.idoperador,0 Tipo_cupon", "tblcapturaoper CA inner join tbloperarios OP on CA.idoperador=OP.idoperario inner join tblActividades ACT on CA.idactivida=ACT.idactivid inner join procesos PRO on (ACT.IDPROCE=PRO.id_pross or ACT.IDPROCE=0)", sWhere & " group by OP.codoper,OP.nomoper,CA.cost_act,CA.minu_act,CA.idoperador,codactiv,nomactiv,idactivid order by OP.codoper,ACT.idactivid").Tables(0)
+                ' rules below never apply to its rows; its minutes follow the rule above (a
+                ' coupon of type 2 gives 0, so its day keeps the raw min_ci).
+                dt = devuelveDts("OP.codoper,OP.nomoper,'' fecha,codactiv,nomactiv,CA.cost_act,CASE WHEN CU.Tipo_cupon=2 THEN 0 ELSE CA.minu_act END minu_act,1 total,1 jornada,0 MUESTRA,idactivid,CA.idoperador,0 Tipo_cupon", "tblcapturaoper CA inner join tbloperarios OP on CA.idoperador=OP.idoperario inner join tblCupones CU on CA.cupones=CU.Id inner join tblActividades ACT on CA.idactivida=ACT.idactivid inner join procesos PRO on (ACT.IDPROCE=PRO.id_pross or ACT.IDPROCE=0)", sWhere & " group by OP.codoper,OP.nomoper,CA.cost_act,CASE WHEN CU.Tipo_cupon=2 THEN 0 ELSE CA.minu_act END,CA.idoperador,codactiv,nomactiv,idactivid order by OP.codoper,ACT.idactivid").Tables(0)
             End If
 
 
@@ -302,8 +303,9 @@ Partial Public Class FrmRptDsj03
                     sCol(13) = FormatNumber(0, OdbConnection.iDecimalesUnidades)
                     ' TOTAL (13) starts at 0 for ponerCantidad to add the days to. VPM (16), the
                     ' cost per minute, is cost_act / minutes, for example 120 / 60 = 2. Zero minutes
-                    ' (an unproductive coupon, type 2) give VPM 0, so the day IMPORTE adds what the
-                    ' row's TOTAL IMP says (cost × 0 pieces) instead of infinity or NaN.
+                    ' (both queries give them to an unproductive coupon, type 2, whose day then keeps
+                    ' its raw min_ci) give VPM 0, so the day IMPORTE adds what the row's TOTAL IMP
+                    ' says (cost × 0 pieces) instead of infinity or NaN.
                     sCol(16) = FormatNumber(If(sExist = 0, 0, dt.AsEnumerable()(Fila)(5).ToString.Trim / dt.AsEnumerable()(Fila)(6).ToString.Trim), OdbConnection.iDecimalesUnidades)
                     dtg(13, iRenctd).Value = FormatNumber(0, OdbConnection.iDecimalesUnidades)
                     dtg(16, iRenctd).Value = sCol(16)

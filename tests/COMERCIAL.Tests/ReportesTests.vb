@@ -385,13 +385,16 @@ Public Class ReportesTests
     ' 0 piezas, captura en 0 minutos) de 9572 el viernes da VPM 0 y no cambia su IMPORTE (antes
     ' VPM "Infinito", IMPORTE "Infinito" y NaN). A4 lleva la fecha de impresión y A5 el periodo, con los
     ' renglones 3 a 6 unidos cada uno por sí (Merge(True); antes una sola unión A3:S6 los tapaba).
+    ' Un cupón C.I. (tipo 2, min_ci 15, costo 30) de 9571 el martes, grabado como lo graba Asignación
+    ' (minu_act = min_ci), da SAM 0, martes y TOTAL 15, VPM 0, y el martes de 9571 MINUTOS 35, IMPORTE
+    ' 40 y % EFIC 8% (antes SAM 15, martes 225 = 15 × 15, VPM 2, MINUTOS 245, IMPORTE 490 y 58%).
     <Fact>
     Public Sub NominaDiariaDeDosOperariosDaPiezasPorCostoCadaDia()
         AbreEmpresaDemo()
         OdbConnection.iDecimalesUnidades = 0   ' de la configuración (FrmGen08)
         Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9570, 'P9570', 'PROCESO 9570')")
         Sql("INSERT INTO tbloperarios (idoperario, codoper, nomoper) VALUES (9571, '9571', 'OPERARIO 9571'), (9572, '9572', 'OPERARIO 9572')")
-        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9573, 'ACT9573', 'CORTAR', 4, 2, 1, '9570'), (9579, 'ACT9579', 'LIMPIAR', 3, 0, 2, '9570')")
+        Sql("INSERT INTO tblactividades (idactivid, codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES (9573, 'ACT9573', 'CORTAR', 4, 2, 1, '9570'), (9579, 'ACT9579', 'LIMPIAR', 3, 0, 2, '9570'), (9580, 'ACT9580', 'JUNTA', 30, 0, 2, '9570')")
         Sql("INSERT INTO planea_produccion (ident, padre, codigo, orden, folio, tipodoc, seriedoc, seccion) VALUES (9574, '0', 'C9574', 9574, 'A01', 'OP', '', 1)")
         Sql("INSERT INTO transacciodocto (iddocto, folio, concep, muestra) VALUES (9575, 9574, 'OP', 0)")
         For Each c As Object() In {New Object() {9576, 9571, 10, New Date(2020, 3, 3)}, New Object() {9577, 9571, 4, New Date(2020, 3, 5)}, New Object() {9578, 9572, 6, New Date(2020, 3, 4)}}
@@ -400,6 +403,8 @@ Public Class ReportesTests
         Next
         Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon, min_ci) VALUES (9579, 9574, 1, 9579, 0, 2, 25)")
         Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9579, 9579, 9572, 9579, 9579, '2020-03-06', '2020-03-06', '10:00', 0, 3, 0, 480, 60)")
+        Sql("INSERT INTO tblcupones (id, id_docto, id_prod, id_act, num_piezas, tipo_cupon, min_ci) VALUES (9580, 9574, 1, 9580, 0, 2, 15)")
+        Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9580, 9580, 9571, 9580, 9580, '2020-03-03', '2020-03-03', '10:00', 0, 30, 15, 480, 60)")
         Dim avisos As New List(Of String)
         Dim inicio As Date = Now.AddSeconds(-1)
         Try
@@ -425,7 +430,7 @@ Public Class ReportesTests
             Assert.Equal({"A3:S3", "A4:S4", "A5:S5", "A6:S6"}, Enumerable.Range(3, 4).Select(Function(f) hoja.Cell(f, 1).MergedRange().RangeAddress.ToStringRelative()))
             Dim filas = hoja.RowsUsed().ToList()
             Dim dias = Function(r As ClosedXML.Excel.IXLRow) Enumerable.Range(8, 7).Select(Function(c) r.Cell(c).GetDouble())
-            Dim op1 = filas.Single(Function(r) r.Cell(3).GetString() = "OPERARIO 9571")
+            Dim op1 = filas.First(Function(r) r.Cell(3).GetString() = "OPERARIO 9571")
             Assert.Equal({0.0, 20, 0, 8, 0, 0, 0}, dias(op1))
             Assert.Equal({28.0, 14, 2, 56}, Enumerable.Range(15, 4).Select(Function(c) op1.Cell(c).GetDouble()))
             Assert.Equal({0.0, 0, 12, 0, 0, 0, 0}, dias(filas.First(Function(r) r.Cell(3).GetString() = "OPERARIO 9572")))
@@ -435,12 +440,19 @@ Public Class ReportesTests
             Dim limpiar = filas.Single(Function(r) r.Cell(5).GetString() = "LIMPIAR")
             Assert.Equal({0.0, 0, 0, 0, 25, 0, 0}, dias(limpiar))
             Assert.Equal({25.0, 0, 0, 0}, Enumerable.Range(15, 4).Select(Function(c) limpiar.Cell(c).GetDouble()))
+            Dim junta = filas.Single(Function(r) r.Cell(5).GetString() = "JUNTA")
+            Assert.Equal(0.0, junta.Cell(7).GetDouble())
+            Assert.Equal({0.0, 15, 0, 0, 0, 0, 0}, dias(junta))
+            Assert.Equal({15.0, 0, 0, 0}, Enumerable.Range(15, 4).Select(Function(c) junta.Cell(c).GetDouble()))
+            Dim minutos = filas.First(Function(r) r.Cell(6).GetString() = "MINUTOS")
+            Assert.Equal({35.0, 8}, {minutos.Cell(9).GetDouble(), minutos.Cell(11).GetDouble()})
+            Assert.Equal("8%", filas.First(Function(r) r.Cell(6).GetString() = "% EFIC").Cell(9).GetString())
         Finally
-            Sql("DELETE FROM tblcapturaoper WHERE ident BETWEEN 9576 AND 9579")
-            Sql("DELETE FROM tblcupones WHERE id BETWEEN 9576 AND 9579")
+            Sql("DELETE FROM tblcapturaoper WHERE ident BETWEEN 9576 AND 9580")
+            Sql("DELETE FROM tblcupones WHERE id BETWEEN 9576 AND 9580")
             Sql("DELETE FROM transacciodocto WHERE iddocto = 9575")
             Sql("DELETE FROM planea_produccion WHERE ident = 9574")
-            Sql("DELETE FROM tblactividades WHERE idactivid IN (9573, 9579)")
+            Sql("DELETE FROM tblactividades WHERE idactivid IN (9573, 9579, 9580)")
             Sql("DELETE FROM tbloperarios WHERE idoperario IN (9571, 9572)")
             Sql("DELETE FROM procesos WHERE id_pross = 9570")
         End Try

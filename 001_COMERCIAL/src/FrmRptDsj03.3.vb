@@ -243,7 +243,7 @@ Partial Public Class FrmRptDsj03
 
                     ' The range passed runs from iAuxRenP_TKT to iAuxRen - 1, which covers the
                     ' detail rows of the operator just finished.
-                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 1, 0, xlsHoja)
+                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 1, 0, xlsHoja, dtg.Rows(xiRenglon))
                     dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                     Me.enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, sDecUni)
                     iAuxRen += 1
@@ -252,14 +252,14 @@ Partial Public Class FrmRptDsj03
                     limpiaArreglo()
                     sCol(4) = FormatNumber(xiCUP_PRO, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
                     sCol(5) = "IMPORTE"
-                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 2, 0, xlsHoja)
+                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 2, 0, xlsHoja, dtg.Rows(xiRenglon + 1))
                     dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                     Me.enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, "0.00")
                     iAuxRen += 1
                     dtg.Rows.Add("", "", "", "", "", "% EFIC")
                     limpiaArreglo()
                     sCol(5) = "% EFIC"
-                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(Fila - 1)(11).ToString.Trim), xlsHoja)
+                    Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(Fila - 1)(11).ToString.Trim), xlsHoja, dtg.Rows(xiRenglon + 2))
                     dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                     Me.enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, sDecUni)
                     iAuxRen += 1
@@ -372,7 +372,7 @@ Partial Public Class FrmRptDsj03
                 limpiaArreglo()
                 sCol(4) = "Tickets"
                 sCol(5) = "MINUTOS"
-                sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 1, 0, xlsHoja)
+                sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 1, 0, xlsHoja, dtg.Rows(xiRenglontkt))
                 dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                 enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, sDecUni)
                 iAuxRen = iAuxRen + 1
@@ -380,7 +380,7 @@ Partial Public Class FrmRptDsj03
                 limpiaArreglo()
                 sCol(4) = FormatNumber(xiCUP_PRO, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.UseDefault)
                 sCol(5) = "IMPORTE"
-                Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 2, 0, xlsHoja)
+                Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 2, 0, xlsHoja, dtg.Rows(xiRenglontkt + 1))
                 dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                 Me.enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, "0.00")
                 iAuxRen += 1
@@ -388,7 +388,7 @@ Partial Public Class FrmRptDsj03
                 limpiaArreglo()
                 sCol(5) = "% EFIC"
                 ' % EFIC for the last operator uses the operator of the final data row.
-                Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(dt.Rows.Count - 1)(11).ToString.Trim), xlsHoja)
+                Me.sumaFac_x_Dia(iAuxRenP_TKT, iAuxRen - 1, 3, CInt(dt.AsEnumerable()(dt.Rows.Count - 1)(11).ToString.Trim), xlsHoja, dtg.Rows(xiRenglontkt + 2))
                 dgvRenxlsOrig = dtg.Rows(dtg.RowCount - 1)
                 enviaExcel(xlsHoja, 1, iAuxRen, dgvRenxlsOrig, sDecUni)
                 iAuxRen += 1

@@ -93,10 +93,11 @@ Partial Public Class FrmRptDsj03
             End If
         Next
     End Sub
-    Private Sub sumaFac_x_Dia(ByVal iPosIni As Integer, ByVal iRenAct1 As Integer, ByVal iTipo As Integer, ByVal iIdOperario As Integer, ByVal hojaEx As Excel.Worksheet)
+    Private Sub sumaFac_x_Dia(ByVal iPosIni As Integer, ByVal iRenAct1 As Integer, ByVal iTipo As Integer, ByVal iIdOperario As Integer, ByVal hojaEx As Excel.Worksheet, ByVal rFila As DataGridViewRow)
         ' There are seven day slots starting at index 7: the subtotal rows are written from sheet
         ' column 1, so slot 7 lands in sheet column 8, the first day column of the detail rows
-        ' (written from sheet column 2).
+        ' (written from sheet column 2). The subtotal's grid row rFila, which the summary grid
+        ' shows, takes each slot under its day column, slot 7 in column 6.
         Dim iPosIniFact As Integer = 7
         Dim dFecha As Date = dtpFechaI.Value
         Dim nJornada As Double = 0
@@ -155,6 +156,7 @@ Partial Public Class FrmRptDsj03
                     End If
                 End If
             End If
+            rFila.Cells(iPosIniFact - 1).Value = sCol(iPosIniFact)
             iPosIniFact += 1
         Next
     End Sub

@@ -78,8 +78,9 @@ Partial Public Class FrmRptDsj03
             Dim sDiaC As Integer
             Dim sFechaE As Date
 
-            ' Column i+4 (the day columns 6 to 12) is labelled with the weekday of the start date
-            ' plus i-2 days. For example, i = 2 labels column 6 with the chosen date's weekday.
+            ' Column i+4 (the day columns 6 to 12) of the report and of the summary grid is labelled
+            ' with the weekday of the start date plus i-2 days. For example, i = 2 labels column 6
+            ' with the chosen date's weekday.
             Do While i < 9
                 sFechaE = DateAdd(DateInterval.Day, i - 2, dtpFechaI.Value)
                 sDiaC = Weekday(sFechaE, 2)
@@ -89,6 +90,7 @@ Partial Public Class FrmRptDsj03
                 End If
 
                 dgvReporte.Columns(i + 4).HeaderText = sDia(sDiaC - 1)
+                dgvReporteResumen.Columns(i + 4).HeaderText = sDia(sDiaC - 1)
                 i = i + 1
             Loop
         Catch ex As Exception

@@ -363,7 +363,8 @@ Public Class ReportesTests
 
     ' Trabajo: Nómina diaria (FrmRptDsj03): los siete días de la rejilla se rotulan desde la fecha
     ' elegida (un miércoles da MIERCOLES … MARTES); antes el ciclo iba hasta la columna 36 de 21
-    ' ("Index was out of range").
+    ' ("Index was out of range"). El resumen (sin "Detallado") rotula sus días igual (antes LUNES …
+    ' DOMINGO siempre).
     <Fact>
     Public Sub NominaDiariaRotulaLosSieteDiasDesdeLaFechaElegida()
         AbreEmpresaDemo()
@@ -375,6 +376,8 @@ Public Class ReportesTests
             Assert.Empty(avisos)
             Dim rejilla As DataGridView = CType(Campo(frm, "dgvReporte"), DataGridView)
             Assert.Equal({"MIERCOLES", "JUEVES", "VIERNES", "SABADO", "DOMINGO", "LUNES", "MARTES"}, Enumerable.Range(6, 7).Select(Function(c) rejilla.Columns(c).HeaderText))
+            Dim resumen As DataGridView = CType(Campo(frm, "dgvReporteResumen"), DataGridView)
+            Assert.Equal({"MIERCOLES", "JUEVES", "VIERNES", "SABADO", "DOMINGO", "LUNES", "MARTES"}, Enumerable.Range(6, 7).Select(Function(c) resumen.Columns(c).HeaderText))
         End Using
     End Sub
     ' Trabajo: Nómina diaria (FrmRptDsj03) de dos operarios por la semana del lunes 2/3/2020, la
@@ -388,6 +391,8 @@ Public Class ReportesTests
     ' Un cupón C.I. (tipo 2, min_ci 15, costo 30) de 9571 el martes, grabado como lo graba Asignación
     ' (minu_act = min_ci), da SAM 0, martes y TOTAL 15, VPM 0, y el martes de 9571 MINUTOS 35, IMPORTE
     ' 40 y % EFIC 8% (antes SAM 15, martes 225 = 15 × 15, VPM 2, MINUTOS 245, IMPORTE 490 y 58%).
+    ' Con Aceptar y sin "Detallado", el resumen en pantalla muestra bajo cada operario los días de
+    ' sus renglones MINUTOS, IMPORTE y % EFIC como el libro (antes solo sus rótulos, los días vacíos).
     <Fact>
     Public Sub NominaDiariaDeDosOperariosDaPiezasPorCostoCadaDia()
         AbreEmpresaDemo()
@@ -407,6 +412,7 @@ Public Class ReportesTests
         Sql("INSERT INTO tblcapturaoper (ident, folio, idoperador, idactivida, cupones, fecha, fechatra, horacap, cancela, cost_act, minu_act, jornamin, comidmin) VALUES (9580, 9580, 9571, 9580, 9580, '2020-03-03', '2020-03-03', '10:00', 0, 30, 15, 480, 60)")
         Dim avisos As New List(Of String)
         Dim inicio As Date = Now.AddSeconds(-1)
+        Dim resumen As List(Of String()) = Nothing
         Try
             Using t As Timer = CierraAvisos(avisos), frm As New FrmRptDsj03
                 frm.Show()
@@ -420,7 +426,11 @@ Public Class ReportesTests
                 CType(Campo(frm, "dtpFechaI"), DateTimePicker).Value = New Date(2020, 3, 2)
                 Llama(frm, "dtpFechaI_CloseUp", frm, EventArgs.Empty)
                 CType(Campo(frm, "dtpFechaF"), DateTimePicker).Value = New Date(2020, 3, 8)
-                Llama(frm, "thrReporte")
+                CType(Campo(frm, "chkDetalle"), CheckBox).Checked = False
+                Dim rejilla As DataGridView = CType(Campo(frm, "dgvReporteResumen"), DataGridView)
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                Espera(Function() rejilla.RowCount = 8 AndAlso Not rejilla.Columns(4).Visible)
+                resumen = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) Enumerable.Range(0, 13).Select(Function(c) CStr(r.Cells(c).Value)).ToArray()).ToList()
                 frm.Hide()
             End Using
             Assert.Empty(avisos)
@@ -447,6 +457,10 @@ Public Class ReportesTests
             Dim minutos = filas.First(Function(r) r.Cell(6).GetString() = "MINUTOS")
             Assert.Equal({35.0, 8}, {minutos.Cell(9).GetDouble(), minutos.Cell(11).GetDouble()})
             Assert.Equal("8%", filas.First(Function(r) r.Cell(6).GetString() = "% EFIC").Cell(9).GetString())
+            Assert.Equal({"9571", "OPERARIO 9571", "9572", "OPERARIO 9572"}, {resumen(0)(0), resumen(0)(1), resumen(4)(0), resumen(4)(1)})
+            Dim totales = filas.Where(Function(r) {"MINUTOS", "IMPORTE", "% EFIC"}.Contains(r.Cell(6).GetString()))
+            Assert.Equal(totales.Select(Function(r) String.Join(" ", {6}.Concat(Enumerable.Range(8, 7)).Select(Function(c) r.Cell(c).GetString()))),
+                         resumen.Where(Function(r, i) i Mod 4 <> 0).Select(Function(r) String.Join(" ", r.Skip(5).Take(8))))
         Finally
             Sql("DELETE FROM tblcapturaoper WHERE ident BETWEEN 9576 AND 9580")
             Sql("DELETE FROM tblcupones WHERE id BETWEEN 9576 AND 9580")

@@ -32,13 +32,14 @@ namespace ObviLio.Clases
                 OLEDBC.Open();
                 dataCommand = new OleDbCommand(QUERY, OLEDBC);
                 dataCommand.ExecuteNonQuery();
-                // The connection is closed only on success; if ExecuteNonQuery throws, the catch
-                // block does not close it.
+                // The connection is closed here on success; if ExecuteNonQuery throws, the catch
+                // block closes it.
                 OLEDBC.Close();
                 BND = Convert.ToInt32(dmqjuzmzl.fcgpgfnpb(-400113130));
             }
             catch (Exception EX)
             {
+                if (OLEDBC != null) OLEDBC.Close();
                 System.Windows.Forms.MessageBox.Show(EX.Message);
                 BND = Convert.ToInt32(dubiwluin.ptufntlqk(-655807754));
             }

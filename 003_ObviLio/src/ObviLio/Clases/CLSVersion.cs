@@ -51,6 +51,8 @@ namespace ObviLio.Clases
                         // the old file, the old trailing bytes stay at the end.
                         FileStream OBJARCHIVO = new FileStream(ARCHIVOPROD, FileMode.OpenOrCreate);
                         BinaryWriter E = new BinaryWriter(OBJARCHIVO);
+                        try
+                        {
                         // Rows are written in order until the first row whose key column is null;
                         // that null row ends the list, so rows after a gap are never written.
                         for (int i = Convert.ToInt32(qnzyfoqnu.nscvgtyst(-864547168));
@@ -74,7 +76,11 @@ namespace ObviLio.Clases
                                 break;
                             }
                         }
-                        E.Close();
+                        }
+                        finally
+                        {
+                            E.Close();
+                        }
                         // TKTemp holds the extracted temporary files and is removed recursively
                         // once the version file has been written.
                         bool eeeHB = System.IO.Directory.Exists(
@@ -228,16 +234,14 @@ namespace ObviLio.Clases
                                 // When a change is found, the old version file is deleted and
                                 // replaced by one named after the delivered version.
                                 string RUTADESTINO = RUTAEMPRESA + @"\DEElroRex\";
-                                if (System.IO.File.Exists(RUTADESTINO + ObviLio.Properties.Settings.Default.VersionTTEK +
-                                    ".TKSPROD"))
-                                {
-                                    System.IO.File.Delete(RUTADESTINO + ObviLio.Properties.Settings.Default.VersionTTEK +
-                                    ".TKSPROD");
-                                }
+                                string ARCHIVOANTERIOR = RUTADESTINO + ObviLio.Properties.Settings.Default.VersionTTEK +
+                                    ".TKSPROD";
                                 RUTADESTINO = RUTADESTINO + Tablas[Convert.ToInt32(imrakrpmo.qvtpewkse(1127107969)),
                                     Convert.ToInt32(trogghziu.vivbivcuf(881754055))] + ".TKSPROD";
-                                FileStream OBJARCHIVO = new FileStream(RUTADESTINO, FileMode.OpenOrCreate);
+                                FileStream OBJARCHIVO = new FileStream(RUTADESTINO, FileMode.Create);
                                 BinaryWriter DEPLOYMENT = new BinaryWriter(OBJARCHIVO);
+                                try
+                                {
                                 for (int i = Convert.ToInt32(fkcuyphid.iqrplkqgt(-1887091258));
                                     (i > bnqgsjyik.kbrpclahj(Tablas.Length, Convert.ToInt32(pytdnaxrh.bstagbpio(-415996016)))) == Convert.ToBoolean(zdvtejamj.aswkjhhaf(1992141293));
                                     i = xmjeugqnu.fucgxcrxe(i, Convert.ToInt32(eadcctgxl.beseeeywc(709271394))))
@@ -257,7 +261,11 @@ namespace ObviLio.Clases
                                         break;
                                     }
                                 }
-                                DEPLOYMENT.Close();
+                                }
+                                finally
+                                {
+                                    DEPLOYMENT.Close();
+                                }
                                 // The stored version moves to the delivered one only after the new
                                 // file is closed, so a failure partway through keeps the old
                                 // number.
@@ -265,6 +273,11 @@ namespace ObviLio.Clases
                                 Tablas[Convert.ToInt32(zrnuubnfo.hruzatmcl(-1650827509)),
                                 Convert.ToInt32(zooihptfx.jfavazaqv(-1682431635))];
                                 ObviLio.Properties.Settings.Default.Save();
+                                if (!string.Equals(ARCHIVOANTERIOR, RUTADESTINO, StringComparison.OrdinalIgnoreCase) &&
+                                    System.IO.File.Exists(ARCHIVOANTERIOR))
+                                {
+                                    System.IO.File.Delete(ARCHIVOANTERIOR);
+                                }
                                 // BORRAR ARCHIVOS TEMPORALES
                                 bool eeeHB = System.IO.Directory.Exists(RUTAEMPRESA +
                                     @"\TKTemp\" );
@@ -291,6 +304,7 @@ namespace ObviLio.Clases
                         string ARCHIVOPRODWO = RUTAEMPRESA + @"\DEElroRex\" + ObviLio.Properties.Settings.Default.VersionTTEK
                         + ".TKSPROD";
                         FileStream OBJARCHIVOWO = new FileStream(ARCHIVOPRODWO, FileMode.OpenOrCreate);
+                        OBJARCHIVOWO.SetLength(0);
                         BinaryWriter EWO = new BinaryWriter(OBJARCHIVOWO);
                         for (int i = Convert.ToInt32(meryshpus.qtgevcvhy(-1968411747));
                             (i > ksjebisdt.wmcanppwv(Tablas.Length, Convert.ToInt32(meryshpus.qtgevcvhy(-1968411748)))) == Convert.ToBoolean(lbjcdxwky.iojbmeisp(-1359512726));

@@ -61,6 +61,23 @@ public class ConsultaVersionTests : IDisposable
         Assert.Null(tablas[2, 0]);
     }
 
+    // Two records for one row: the read fails (0, its message closed) and does not leave the file open.
+    [Fact]
+    public void LecturaFallidaNoDejaAbiertoElArchivoDeVersion()
+    {
+        Directory.CreateDirectory(RUTA + "\\TKTemp");
+        string archivo = RUTA + "\\TKTemp\\ VersionPRINOVIO.prinovio";
+        using (BinaryWriter w = new BinaryWriter(File.Create(archivo)))
+            for (int r = 0; r < 2; r++) { w.Write(r); w.Write("TABLA"); w.Write(1); w.Write(2); w.Write("NUEVA"); w.Write(3); w.Write("1.0"); }
+        using (var cierra = new System.Windows.Forms.Timer { Interval = 200 })
+        {
+            cierra.Tick += (s, e) => { foreach (var f in new System.Collections.ArrayList(System.Windows.Forms.Application.OpenForms)) ((System.Windows.Forms.Form)f).Close(); };
+            cierra.Start();
+            Assert.Equal(0, ConsultaVersion.LEERARCHIVOTEMPORAL(new string[1, 7], RUTA));
+        }
+        using (new FileStream(archivo, FileMode.Open, FileAccess.ReadWrite, FileShare.None)) { }
+    }
+
     // Writes a FoxPro table header with the given fields (name, type, width, decimals, flags).
     static void EscribeDbf(string archivo, params object[][] campos)
     {

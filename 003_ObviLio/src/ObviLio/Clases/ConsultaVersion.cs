@@ -58,8 +58,9 @@ namespace ObviLio.Clases
                 // for example when there are more records than rows in TABLASPREDETERMINADAS.
                 if (File.Exists(RUTAADMIN + "\\TKTemp\\ VersionPRINOVIO.prinovio"))
                 {
-                    FileStream E = new FileStream(RUTAADMIN + "\\TKTemp\\ VersionPRINOVIO.prinovio", FileMode.Open);
-                    BinaryReader Leer = new BinaryReader(E);
+                    using (FileStream E = new FileStream(RUTAADMIN + "\\TKTemp\\ VersionPRINOVIO.prinovio", FileMode.Open))
+                    using (BinaryReader Leer = new BinaryReader(E))
+                    {
                     //SI EL ARCHIVO NO LLEGO A SU FIN, EXTRAERA LOS DATOS
                     while (E.Length != E.Position)
                     {
@@ -77,6 +78,7 @@ namespace ObviLio.Clases
                     }
                     Leer.Close();
                     E.Close();
+                    }
                     BND = 1;
                 }
                 else
@@ -101,10 +103,9 @@ namespace ObviLio.Clases
             try
             {
                 int I = 0;
-                // Length of a 2D array is rows times columns, so this bound goes past the row
-                // count; the loop only stays in range because it stops at the first row whose
-                // column 0 is null.
-                for (I = 0; I < ARREGLOS.Length - 1; I = I + 1)
+                // GetLength(0) is the row count, so the loop stops at the last row or at the
+                // first row whose column 0 is null.
+                for (I = 0; I < ARREGLOS.GetLength(0); I = I + 1)
                 {
                     // Returns 1 as soon as the first row is filled, and 0 when the array starts
                     // with an empty row.
@@ -238,11 +239,10 @@ namespace ObviLio.Clases
             {
                 BND = 0;
                 string NRUTA = "";
-                // Substring starts at index 1, dropping the first character, and its length runs
-                // to the last backslash, so this expects a path that begins with a backslash which
-                // is then added back.
-                NRUTA = RUTAEMPRESA.Substring(1, RUTAEMPRESA.LastIndexOf("\\"));
-                NRUTA = "\\" + NRUTA + "Predeterminada\\PRINOVIO";
+                // Substring keeps the path up to and including the last backslash, so the
+                // template folder is a sibling of the company folder.
+                NRUTA = RUTAEMPRESA.Substring(0, RUTAEMPRESA.LastIndexOf("\\") + 1);
+                NRUTA = NRUTA + "Predeterminada\\PRINOVIO";
 
                 BND = OBTENERESTRUCTURATABLAS(TABLASARREGLOS, ARCHIVOSDBF, RUTAEMPRESA, NRUTA);
             }
@@ -328,7 +328,7 @@ namespace ObviLio.Clases
                 int VERIFICACIONCREACIONTMPORIGINAL = 0;
                 int VERIFICACIONCREACIONTMPNUEVA = 0;
 
-                for (int I = 0; I <= TABLASARREGLOS.Length - 1; I = I + 1)
+                for (int I = 0; I <= TABLASARREGLOS.GetLength(0) - 1; I = I + 1)
                 {
                     if (TABLASARREGLOS[I, 0] != null)
                     {
@@ -450,7 +450,7 @@ namespace ObviLio.Clases
                 DataTable TBLN = new DataTable();
                 int I = 0;
 
-                for (I = 0; I <= ARREGLO.Length - 1; I = I + 1)
+                for (I = 0; I <= ARREGLO.GetLength(0) - 1; I = I + 1)
                 {
                     if (ARREGLO[I, 1] != null)
                     {

@@ -171,12 +171,13 @@ namespace ObviLio
         {
             try
             {
-                // TF finishes the task here. Execution then still falls through to the BANDERA1
+                // TF finishes the task here and returns without reaching the BANDERA1
                 // checks below.
                 if (TTAP == "TF")
                 {
                     BANDERA1 = Global.D9;
                     TERMINARTAREA();
+                    return;
                 }
 
                 if (BANDERA1 == Global.D1)
@@ -316,7 +317,10 @@ namespace ObviLio
 
             }
             catch (Exception ex)
-            { MessageBox.Show(ex.Message); }
+            {
+                TTAP = "TT";
+                MessageBox.Show(ex.Message);
+            }
         }
 
         private void bwVR_RunWorkerCompleted(object sender, System.ComponentModel.RunWorkerCompletedEventArgs e)
@@ -339,6 +343,11 @@ namespace ObviLio
                     pgb.Value = Global.D54;
 
                     bwRV.RunWorkerAsync();
+                }
+                else
+                {
+                    BANDERA1 = Global.D1;
+                    TERMINARTAREA();
                 }
                   
             }
@@ -446,7 +455,7 @@ namespace ObviLio
                         
                     }
                     else
-                    if (BANDERA1 == Global.D11)
+                    if (BANDERA1 == Global.D11 || BANDERA1 == Global.D2 || BANDERA1 == Global.D9 || BANDERA1 == Global.D54)
                         {
                             lblpt.Text = "ERROR AL ACTUALIZAR";
                             pb6.Image = ObviLio.Properties.Resources.serror;

@@ -16,8 +16,9 @@ Public Class CLSArchivo
 
                 NumeroVersion = 1
 
-                Dim ArchivoConfiguracion As New FileStream(filesCertificados(0), FileMode.Open)
+                Dim ArchivoConfiguracion As New FileStream(filesCertificados(0), FileMode.Open, FileAccess.Read, FileShare.Read)
                 Dim BinaryBasedatos As New BinaryReader(ArchivoConfiguracion)
+                Try
                 While BinaryBasedatos.BaseStream.Position < BinaryBasedatos.BaseStream.Length - 1
                     TABLASARCHIVOCONFIGURACION(x, 0) = BinaryBasedatos.ReadString()
                     TABLASARCHIVOCONFIGURACION(x, 1) = BinaryBasedatos.ReadString()
@@ -28,8 +29,10 @@ Public Class CLSArchivo
                     TABLASARCHIVOCONFIGURACION(x, 6) = BinaryBasedatos.ReadString() 'Ultima Vs OLD
                     x = x + 1
                 End While
+                Finally
                 'CERRAMOS EL ARCHIVO Y YA SACAMOS DE LA MEMORIA TODAS LAS VARIABLES PARA PODER OCUPAR ESTO DE NUEVO
                 BinaryBasedatos.Close()
+                End Try
             End If
         End If
         If CLSVersion.VERIFICAARCHIVOVERSIONTEKNOPROD(My.Resources.DBInsert, StrRutaDatos, TABLASARCHIVOCONFIGURACION, NumeroVersion) = 2 Then

@@ -161,7 +161,7 @@ Public Class CLSDocumento
     End Sub
 
     Public Function setNewDetail(mCodProdSer As String, mCodAlmacen As String, mPrecio As Double, mUnidades As Double, Fecha As String) As Integer
-        Movimiento = New CLSMovimiento(mCodAlmacen, mCodProdSer, (Movimientos.Count + 2) * 99999999, mPrecio, "Referencia", mUnidades, Fecha)
+        Movimiento = New CLSMovimiento(mCodAlmacen, mCodProdSer, (Movimientos.Count + 1) * 100, mPrecio, "Referencia", mUnidades, Fecha)
         Movimiento.Grabar(idDocumento)
         Movimientos.Add(Movimiento)
         Return Movimiento.idMovimiento
@@ -221,6 +221,8 @@ Public Class CLSDocumento
             lError = grabar
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            grabar = -1
+            lError = grabar
         End Try
     End Function
     Private Sub Afecta(ByVal LlaveDocto As SDK_ADMW.tLlaveDocto)
@@ -335,20 +337,27 @@ Public Class CLSDocumento
     End Function
 
     Public Sub deleteAllDetails()
+        Dim pendientes As New List(Of CLSMovimiento)
         For Each movimiento As CLSMovimiento In Movimientos
-            If movimiento.Delete(LlaveDocto) = 0 Then
+            Dim resultado As Integer = movimiento.Delete(LlaveDocto)
+            If resultado <> 0 Then
+                lError = resultado
+                pendientes.Add(movimiento)
             End If
         Next
 
         Movimientos.Clear()
+        Movimientos.AddRange(pendientes)
     End Sub
 
     Public Function Delete()
         Delete = 0
 
-        Delete = (lError = SDK_ADMW.fBuscaDocumento(LlaveDocto))
+        lError = SDK_ADMW.fBuscaDocumento(LlaveDocto)
+        Delete = lError
         If Delete = 0 Then
-            Delete = (lError = SDK_ADMW.fBorraDocumento)
+            lError = SDK_ADMW.fBorraDocumento
+            Delete = lError
         End If
     End Function
 
@@ -356,7 +365,7 @@ Public Class CLSDocumento
         Dim mensaje As Integer = lError
         getMessage = ""
 
-        If mensaje > 0 Then
+        If mensaje > 0 And (mensaje < 7 Or mensaje > 10) Then
             Dim Str1 As New Compatibility.VB6.FixedLengthString(256)
 
             Str1.Value = New String(Chr(0), 81)
@@ -392,7 +401,7 @@ Public Class CLSDocumento
                 Dim dato2 As String = ""
                 dato2 = IClsDevuelveDts.DevuelveValor("SUM(SALIDA_ACT)+ SUM(ENT_PROD)", "planea_produccion ", "WHERE orden=" & lFolio, "S")
 
-                If (dato2 <> "NULL" Or dato2 <> "") Then
+                If (dato2.Trim <> "NULL" And dato2.Trim <> "") Then
                     If (dato2.Trim = 0) Then
                         isRemovable = True
                         lError = 231

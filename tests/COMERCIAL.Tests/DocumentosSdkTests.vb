@@ -77,4 +77,28 @@ Public Class DocumentosSdkTests
             sdk.terminaSDK()
         End Try
     End Sub
+
+    ' FRMPLN04 agrega con setNewDetail una partida nueva al pedido agrupado ya grabado; con veinte partidas
+    ' su número de movimiento sigue al de las de addDetail (100, 200...) y la partida se graba. Al borrar el
+    ' pedido agrupado (Delete) el documento sale del sistema anfitrión.
+    <Fact>
+    Public Sub PedidoAgrupadoConVeintePartidasAceptaOtraYSeBorra()
+        AbreEmpresaDemo()
+        Dim sdk As New ClsFuncionesSDK
+        sdk.iniciaSDK()
+        Try
+            Dim pedido As New CLSDocumento("2", New Date(2026, 5, 14), "C001", 1, "", "", 1)
+            For i As Integer = 1 To 20
+                pedido.addDetail("PT001", "1", 12.5, 1.5, "")
+            Next
+            Assert.Equal(0, pedido.grabar())
+            Dim idMovimiento As Integer = pedido.setNewDetail("MP002", "2", 7.25, 2.75, "")
+            Assert.Equal("2100", dts.DevuelveValor("CNUMEROMOVIMIENTO", "admMovimientos", "WHERE CIDMOVIMIENTO=" & idMovimiento))
+            Assert.Equal("21", dts.DevuelveValor("COUNT(*)", "admMovimientos", "WHERE CIDDOCUMENTO=" & pedido.idDocumento))
+            pedido.Delete()
+            Assert.Equal("NULL", dts.DevuelveValor("CIDDOCUMENTO", "admDocumentos", "WHERE CIDDOCUMENTO=" & pedido.idDocumento))
+        Finally
+            sdk.terminaSDK()
+        End Try
+    End Sub
 End Class

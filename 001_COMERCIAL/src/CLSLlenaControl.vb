@@ -450,7 +450,7 @@ Dim IDate As Date
     End Function
     ''' <summary>
     ''' Returns the column values as "a,b,c,", the comma-terminated form ElaboraFiltro expects.
-    ''' Returns "" unless the query yields 60 or more rows. campo must match the result column name,
+    ''' Returns "" when the query yields no rows. campo must match the result column name,
     ''' because rows are read by that name.
     ''' </summary>
     Public Function obtieneCampos(ByVal campo As String, ByVal Tabla As String, ByVal condicion As String) As String
@@ -460,7 +460,7 @@ Dim IDate As Date
         tblTmp = clsMiDataSet.DevuelveDTS(campo, Tabla, condicion, 0).Tables(0)
         contr = tblTmp.Rows.Count
 
-        If contr < 60 = False Then
+        If contr < 1 = False Then
             For Each tbl As DataRow In tblTmp.Rows
                 datos = datos & tbl(campo) & ","
             Next

@@ -13,8 +13,8 @@ Partial Public Class ClsFuncionesSDK
     ''' <summary>
     ''' Pads to aTamanio - 1 characters plus a closing Chr(0), so the result is exactly aTamanio
     ''' long. Example: "ABC" with 10 gives "ABC", six spaces and Chr(0). ByRef, so the caller's
-    ''' variable is overwritten too. If the trimmed text has aTamanio or more characters the space
-    ''' count goes negative and Strings.Left throws.
+    ''' variable is overwritten too. If the trimmed text has aTamanio or more characters it is cut
+    ''' to aTamanio - 1 characters first.
     ''' </summary>
     Public Function f_RellenaConBlancos(ByRef aCadena As String, ByRef aTamanio As Int16) As String
 
@@ -24,6 +24,10 @@ Partial Public Class ClsFuncionesSDK
         Dim FaltanEspacios As Integer
 
         aEspacios = Space(aTamanio)
+
+        If Len(Trim(aCadena)) >= aTamanio Then
+            aCadena = Strings.Left(Trim(aCadena), aTamanio - 1)
+        End If
 
         FaltanEspacios = aTamanio - Len(Trim(aCadena)) - 1
 
@@ -204,10 +208,11 @@ Partial Public Class ClsFuncionesSDK
 
         If ResultadoSDK = 0 Then
             ' The address is linked to idDocto only when the SDK reported success and an id was
-            ' given. tipoDir goes into the SQL unquoted, so it must be numeric text. The UPDATE
+            ' given. tipoDir is converted to an integer before it goes into the SQL, so it must be
+            ' numeric text. The UPDATE
             ' replaces the address type set above with tipoDir.
             If idDocto <> 0 Then
-                iClsManttoTablas.operacion("UPDATE Mgw10011 SET Cidcatal01=" & idDocto & ",Ctipocat01=3,Ctipodir01=" & tipoDir & ",CMUNICIPIO='" & Replace(Municipio, "'", "''") & "' Where Ciddirec01=" & idDireccion)
+                iClsManttoTablas.operacion("UPDATE Mgw10011 SET Cidcatal01=" & idDocto & ",Ctipocat01=3,Ctipodir01=" & CInt(tipoDir) & ",CMUNICIPIO='" & Replace(Municipio, "'", "''") & "' Where Ciddirec01=" & idDireccion)
             End If
         End If
 

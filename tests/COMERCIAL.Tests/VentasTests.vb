@@ -596,4 +596,21 @@ Public Class VentasTests
             BorraPedido(9410)
         End Try
     End Sub
+
+    ' Pedidos (FrmVts08) da de alta la dirección del cliente con altaClienteDir: un número exterior que
+    ' llena su campo (15) se guarda sin su último carácter, el lugar del nulo que cierra el campo.
+    <Fact>
+    Public Sub DireccionConNumeroExteriorDelLargoDelCampoSeDaDeAlta()
+        AbreEmpresaDemo()
+        Dim sdk As New ClsFuncionesSDK
+        sdk.iniciaSDK()
+        Try
+            sdk.altaClienteDir("C001", "Av. Vallarta", "KM 12.5 Nave 7B", "", "Centro", "44100", "3312345678", "", "", "", "", "",
+                               "Guadalajara", "Jalisco", "México", 0, "0", "Zapopan")
+        Finally
+            sdk.terminaSDK()
+        End Try
+        Assert.Equal("KM 12.5 Nave 7", New CLSdevuelveDts().DevuelveValor("CNUMEROEXTERIOR", "admDomicilios",
+                     "WHERE CNOMBRECALLE='Av. Vallarta' AND CIDCATALOGO=1 ORDER BY CIDDIRECCION DESC"))
+    End Sub
 End Class

@@ -216,6 +216,7 @@ Partial Public Class ClsFuncionesSDK
             Else
                 falla(errorsdk, "")
             End If
+            Return clave
         End If
 
         ' The identifier is found by concept, series and folio. Concept and folio go through
@@ -242,9 +243,10 @@ Partial Public Class ClsFuncionesSDK
 
         Dim errorsdk As Integer
 
-        ' If the line cannot be opened, only a message is shown; nothing is cancelled or deleted.
+        ' If the line cannot be opened, a message is shown and the document is deleted.
         If SDK_ADMW.fInsertarMovimiento() <> 0 Then
             MsgBox("No se pudo guardar el Documento")
+            SDK_ADMW.fBorraDocumento()
         Else
 
             errorsdk = SDK_ADMW.fSetDatoMovimiento("Ciddocumento", iddocum)
@@ -399,10 +401,12 @@ Partial Public Class ClsFuncionesSDK
                 ' The buffer holds 1000 characters, but only 255 are passed to fError.
                 msg = Space(1000)
                 SDK_ADMW.fError(errorsdk, msg, 255)
-                ' Only code 1044 is acted on after the save. The stock warning is shown first, and
-                ' then falla2 cancels the line and deletes the document.
+                ' Any nonzero code is acted on after the save. For code 1044 the stock warning is
+                ' shown first; then falla2 cancels the line and deletes the document.
                 If errorsdk = 1044 Then
                     MsgBox("El producto no tiene existencias suficeintes", MsgBoxStyle.Critical)
+                    falla2(errorsdk, "", partida)
+                ElseIf errorsdk <> 0 Then
                     falla2(errorsdk, "", partida)
                 End If
             End If

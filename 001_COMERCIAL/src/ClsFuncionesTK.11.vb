@@ -45,7 +45,7 @@ Partial Public Class ClsFuncionesTK
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ' Section 7 rows are excluded here and loaded below from tblgextras as extra
                 ' expenses.
-                dtHijos = ICLSdevuelveDts.DevuelveDTS("cantidad_u,ccodigop01,mgw10005.cidprodu01,seccion,proceso,cantidad,bautor,salida_act,reservado", "planea_produccion INNER JOIN mgw10005 ON planea_produccion.idprodu01=mgw10005.cidprodu01", "WHERE padre=(select codigo FROM planea_produccion WHERE ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)" & sConnect & "='" & sOrd & "' AND idprodu01=" & idProd & "AND proceso='" & sProc & "') AND ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)" & sConnect & "='" & sOrd & "' and seccion <> 7", 0).Tables(0)
+                dtHijos = ICLSdevuelveDts.DevuelveDTS("cantidad_u,ccodigop01,mgw10005.cidprodu01,seccion,proceso,cantidad,bautor,salida_act,reservado", "planea_produccion INNER JOIN mgw10005 ON planea_produccion.idprodu01=mgw10005.cidprodu01", "WHERE padre=(select codigo FROM planea_produccion WHERE ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)" & sConnect & "='" & sOrd & "' AND idprodu01=" & idProd & " AND proceso='" & sProc & "') AND ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)" & sConnect & "='" & sOrd & "' and seccion <> 7", 0).Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 dtHijos = ICLSdevuelveDts.DevuelveDTS("cantidad_u,admProductos.CCODIGOPRODUCTO,CIDPRODUCTO,seccion,proceso,cantidad,bautor,salida_act,reservado", "planea_produccion INNER JOIN admProductos ON planea_produccion.idprodu01=admProductos.CIDPRODUCTO", "WHERE padre=(select codigo FROM planea_produccion WHERE RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))" & sConnect & "='" & sOrd & "' AND idprodu01=" & idProd & " AND proceso='" & sProc & "') AND RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))" & sConnect & "='" & sOrd & "' and seccion <> 7", 0).Tables(0)
             Else
@@ -157,6 +157,7 @@ Partial Public Class ClsFuncionesTK
                     Dim sProd As String = "CostoProm"
                     dCostoUnitario = FormatNumber(dCostoDir(sClave1, sClave2, sOrdProd, sProd), sCant)
                 Else
+                    dCostoUnitario = 0
 
                 End If
                 Dim conversion As String

@@ -60,7 +60,9 @@ Partial Public Class ClsFuncionesTK
                     ' at the end.
                     If sCosTipo = "" Then
                         ''Buscamos almacen 
-                        iAlmCos = ICLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=48 AND ctipodoc=102", "S")
+                        Dim sAlmCfg As String = ICLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=48 AND ctipodoc=102", "S")
+                        If sAlmCfg = "NULL" Then sAlmCfg = "0"
+                        iAlmCos = sAlmCfg
                         If iAlmCos = 0 Then 'Sino encuentra el almacén
                             MsgBox("Debes de configurar el almacén para obtener el costo promedio por almacén")
                             Return 0

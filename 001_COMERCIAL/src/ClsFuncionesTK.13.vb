@@ -107,7 +107,7 @@ Partial Public Class ClsFuncionesTK
                         Else
                             dubCosto = FormatNumber(dtCostosProc(i)(4).ToString().Trim(), iDecimal, TriState.True, TriState.False, TriState.False)
                         End If
-                        dubCostoUnidad = dubCosto * resultadoHR * CDbl(dtCostosProc(i)(1))
+                        dubCostoUnidad = dubCosto * resultadoHR
                         dResultadoGral = dResultadoGral + dubCostoUnidad
                     End If
                 Next

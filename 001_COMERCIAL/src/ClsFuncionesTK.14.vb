@@ -17,7 +17,7 @@ Partial Public Class ClsFuncionesTK
                 Dim saux As String = dtDatos(i)(colCodigoSAT).ToString().Trim()
 
                 If saux <> "" Or saux <> "NULL" Then
-                    If (listadoSAT.IndexOf(saux) = -1) Then
+                    If (listadoSAT.IndexOf("'" & saux & "'") = -1) Then
                         listadoSAT = listadoSAT & "'" & saux & "',"
                     End If
                 End If
@@ -182,11 +182,11 @@ Partial Public Class ClsFuncionesTK
         recusiva(sPrinci, valor)
 
         For Each lin As String In listaPro
-            lin = lin.Substring(0, lin.Length - 2)
-            Dim arrLin As String() = lin.Split("-"c)
+            lin = lin.Substring(0, lin.Length - 1)
+            Dim arrLin As String() = lin.Split(","c)
             Dim valoInternoMerma As Double = ICLSdevuelveDts.DevuelveValor("merma", "procesos", "where clave='" & sProceso & "'", "I")
             For j As Integer = 0 To arrLin.Length - 1
-                Dim codProcInterno As String = arrLin(j).Substring(arrLin(j).IndexOf(":") + 1, arrLin(j).IndexOf("=") - 3)
+                Dim codProcInterno As String = arrLin(j).Substring(arrLin(j).IndexOf(":") + 1, arrLin(j).IndexOf("=") - arrLin(j).IndexOf(":") - 1)
                 Dim strValor As Double = arrLin(j).Substring(arrLin(j).IndexOf("=") + 1)
                 valoInternoMerma = valoInternoMerma + strValor
                 For k As Integer = 0 To arrPorce.Length - 1
@@ -259,7 +259,7 @@ Partial Public Class ClsFuncionesTK
             Else
                 usuario = objForm.Susuario
             End If
-            sw.Write("El usuario: " + usuario + ", realizó la operación: " + operacion + ", con los valores: " + scadena + ", en el Modulo: " + modulo + ", Registro creado el: " & fechaSys.ToString("yyyy/MM/dd hh:mm:ss") & vbNewLine)
+            sw.Write("El usuario: " + usuario + ", realizó la operación: " + operacion + ", con los valores: " + scadena + ", en el Modulo: " + modulo + ", Registro creado el: " & fechaSys.ToString("yyyy/MM/dd HH:mm:ss") & vbNewLine)
             sw.Flush()
             sw.Close()
         Catch ex As IOException

@@ -426,6 +426,21 @@ Public Class IngenieriaTests
     ' FrmIng13 no se abre aquí: su diseñador pasa por la capa de protección (p. ej. BorderStyle de
     ' grdExplosion), así que Analizar/Excel no tienen prueba.
 
+    ' Su Analizar pide a arregloMerma la merma de cada código; con un subensamble (SE9609) cuyo proceso no
+    ' tiene merma (0), cada código queda con la merma del proceso del producto.
+    <Fact>
+    Public Sub MermaDeLaSimulacionConUnSubensamble()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        SiembraProducto(9609, "SE9609", "SUBENSAMBLE SIMULADO")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES " &
+            "('E9603', 'SE9609', 'SUBENSAMBLE SIMULADO', 9609, 9603, 'OPERACION', 0, 2, '1', 0.5, 'P96', 1), ('0', 'E9609', 'SE9609', 9609, 9603, 'OPERACION', 0, 1, '1', 1, 'P96', 1)")
+        Dim mermas As String() = {"MP9604", "SE9609"}
+        Call New ClsFuncionesTK().arregloMerma("9603", mermas)
+        Assert.Equal({"MP9604=0.0000", "SE9609=0.0000"}, mermas)
+        BorraSiembra()
+    End Sub
+
     ' Como el usuario: Ingeniería > Implosión lista de materiales; el producto con F3 y Excel. Sus dos
     ' componentes: MP9604 (2 por pieza, 12 en existencia) y MP9605 (1.5 por pieza, 6 en existencia).
     ' El producto tiene otras dos estructuras: molde 9607 (n_optimo 2) y molde 9608 (óptima, MP9606 3 por

@@ -18,7 +18,6 @@ Partial Public Class ClsFuncionesTK
     ''' </summary>
     Public Function EstructuraProducto(ByRef cidproduo1B As Integer, ByRef cantidadProd As Double, Optional ByVal valorPorcent As Double = 0.0, Optional ByVal idMolde As Integer = 0) As DataTable
 
-        Stop
         Dim DtsEstructura As DataTable
         Dim dts As DataTable = New DataTable
 

@@ -137,7 +137,7 @@ Partial Public Class ClsFuncionesTK
 
                     CODIGO_PADRE = ROW.Item("PADRE").ToString.Trim
                     Dim iFila As Integer = TEMP_PROD.Rows.Count
-                    For i As Integer = iFila - 1 To 8
+                    For i As Integer = iFila - 1 To 8 Step -1
                         If CODIGO_PADRE = TEMP_PROD(i).Item(1).ToString.Trim Then
                             MP_REQUERIDA = TEMP_PROD(i).Item("CANTIDAD")
                         End If

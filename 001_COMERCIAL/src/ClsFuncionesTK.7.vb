@@ -37,11 +37,11 @@ Partial Public Class ClsFuncionesTK
         If OdbConnection.sTipoSistema = "AdminPAQ" Then   ' Si el sistema  elegido es Adminpaq 
             ' FoxPro path. Dates use {^...} literals, the mold is compared on its first 11 trimmed
             ' characters, and RECNO() supplies NO_REG. Only orders whose start or end date lies
-            ' inside the requested dates are returned.
+            ' inside the requested dates, or whose dates span them, are returned.
             dtConsulta = ICLSdevuelveDts.DevuelveDTS("IDENT, ORDEN, FOLIO, SERIE, IDPRODU01, PROCESO, SECCION, PADRE, CODIGO, PRODUCTO, FINICIAL, FFINAL, TINICIAL, TFINAL, MAQUINA, MOLDE, CANCEL_VIR, DIAS, TURNOS, TURNO_EX, DURHORAS, HORAS_EXT, BNOLABORAL, BMANTO, RECNO() AS NO_REG, IdTurno", _
                                                           "PLANEA_PRODUCCION", _
                                                           " WHERE ((FINICIAL BETWEEN " & FechaInicialP.ToString("{^yyyy/MM/dd}") & " AND " & dtFecha_InicialB.ToString("{^yyyy/MM/dd}") & _
-                                                           ") OR (FFINAL BETWEEN " & FechaInicialP.ToString("{^yyyy/MM/dd}") & " AND " & dtFecha_InicialB.ToString("{^yyyy/MM/dd}") & "))" & _
+                                                           ") OR (FFINAL BETWEEN " & FechaInicialP.ToString("{^yyyy/MM/dd}") & " AND " & dtFecha_InicialB.ToString("{^yyyy/MM/dd}") & ") OR (FINICIAL <= " & FechaInicialP.ToString("{^yyyy/MM/dd}") & " AND FFINAL >= " & dtFecha_InicialB.ToString("{^yyyy/MM/dd}") & "))" & _
                                                            " AND (MAQUINA =" & LiteralFox(Maquina_Con) & " OR substr(alltrim(MOLDE),1,11) = " & LiteralFox(Molde_Con) & _
                                                            ") AND PROCESO = " & LiteralFox(iProceso) & " AND CANCEL_VIR=.F. AND STATORD=0 ORDER BY FINICIAL ASC, MAQUINA ASC, MOLDE ASC", 0).Tables(0)
         Else
@@ -51,7 +51,7 @@ Partial Public Class ClsFuncionesTK
             dtConsulta = ICLSdevuelveDts.DevuelveDTS("IDENT, ORDEN, FOLIO, SERIE, IDPRODU01, PROCESO, SECCION, PADRE, CODIGO, PRODUCTO, FINICIAL, FFINAL, TINICIAL, TFINAL, MAQUINA, MOLDE, CANCEL_VIR, DIAS, TURNOS, TURNO_EX, DURHORAS, HORAS_EXT, BNOLABORAL, BMANTO,ROW_NUMBER() over(order by TURNOS) AS NO_REG, IdTurno", _
                                                            "PLANEA_PRODUCCION", _
                                                            " WHERE ((FINICIAL BETWEEN '" & FechaInicialP.ToString("yyyy/MM/dd") & "' AND '" & dtFecha_InicialB.ToString("yyyy/MM/dd") & _
-                                                           "') OR (FFINAL BETWEEN '" & FechaInicialP.ToString("yyyy/MM/dd") & "' AND '" & dtFecha_InicialB.ToString("yyyy/MM/dd") & "'))" & _
+                                                           "') OR (FFINAL BETWEEN '" & FechaInicialP.ToString("yyyy/MM/dd") & "' AND '" & dtFecha_InicialB.ToString("yyyy/MM/dd") & "') OR (FINICIAL <= '" & FechaInicialP.ToString("yyyy/MM/dd") & "' AND FFINAL >= '" & dtFecha_InicialB.ToString("yyyy/MM/dd") & "'))" & _
                                                            " AND (MAQUINA ='" & Replace(Maquina_Con, "'", "''") & "' OR MOLDE = '" & Replace(Molde_Con, "'", "''") & _
                                                            "') AND PROCESO = '" & Replace(iProceso, "'", "''") & "' AND CANCEL_VIR=0 AND STATORD=0 ORDER BY FINICIAL ASC, MAQUINA ASC, MOLDE ASC", 0).Tables(0)
         End If
@@ -166,7 +166,7 @@ Partial Public Class ClsFuncionesTK
             ' I_Ensamble is a one-character string compared with 0, so it is converted to a
             ' number. A non-numeric flag throws, and only flag 0 is checked for conflicts.
             If I_Ensamble = 0 And ExisteO = 4 Then
-                iDt = 2
+                iDt = 0
                 Detalles = 0
                 ' A row that is the order being scheduled clears IconII and is not a conflict.
                 If Ordenf3 = sBusqueLl Or Cancel_vir Then
@@ -177,15 +177,15 @@ Partial Public Class ClsFuncionesTK
                         'rutina para saber si le existe la orden a la maquina
                         '************************************************************************************
                         If (NoDiasi >= INoDiasL) And (NoDiasi <= INoDiasM) Then
-                            iDt = 2   'LE EXISTE FECHA INICIAL
+                            iDt = 4   'LE EXISTE FECHA INICIAL
                         ElseIf (NoDiasF >= INoDiasL) And (NoDiasF <= INoDiasM) Then
                             iDt = 4   'LE EXISTE FECHA FINAL
                         End If
 
-                        ' When the existing start falls inside the requested span, iDt becomes 1
-                        ' and no machine warning follows.
+                        ' When the existing start falls inside the requested span, iDt becomes 4
+                        ' and the machine warning follows.
                         If (INoDiasL >= NoDiasi) And (INoDiasL <= NoDiasF) Then
-                            iDt = 1  'LE EXISTE FECHA INICIAL
+                            iDt = 4  'LE EXISTE FECHA INICIAL
                         ElseIf (INoDiasM >= NoDiasi) And (INoDiasM <= NoDiasF) Then
                             iDt = 4 'LE EXISTE FECHA FINAL
                         End If
@@ -248,7 +248,7 @@ Partial Public Class ClsFuncionesTK
                                     ORDENMOV.Rows.Add(Fila_Mov)
                                     IconII = 1
                                     ' P = 3 skips the mold check. IconII is now 1, so the check
-                                    ' below returns right away.
+                                    ' below moves on to the next row.
                                     P = 3
                                 Else
                                     ' Answering No returns "0".
@@ -264,11 +264,9 @@ Partial Public Class ClsFuncionesTK
                             End If
                         End If
                     End If
-                    ' Reached with IconII 1 whenever no earlier row cleared it, so the function
-                    ' returns "0" at this point.
-                    If IconII = 1 Then
-                        Revisa_Ocupacion = 0
-                        Exit Function
+                    ' Once a machine conflict is accepted, the rest of this row is skipped.
+                    If IconII = 1 And P = 3 Then
+                        Continue For
                     End If
 
                     ' The mold check runs only when no machine conflict was recorded.
@@ -276,15 +274,15 @@ Partial Public Class ClsFuncionesTK
 
                         If Molde = Molde_Con Then
                             If (NoDiasi >= INoDiasL) And (NoDiasi <= INoDiasM) Then
-                                iDt = 5   'LE EXISTE FECHA INICIAL
+                                iDt = 2   'LE EXISTE FECHA INICIAL
                             ElseIf (NoDiasF >= INoDiasL) And (NoDiasF <= INoDiasM) Then
-                                iDt = 1   'LE EXISTE FECHA FINAL
+                                iDt = 2   'LE EXISTE FECHA FINAL
                             End If
 
                             If (INoDiasL >= NoDiasi) And (INoDiasL <= NoDiasF) Then
-                                iDt = 0  'LE EXISTE FECHA INICIAL
+                                iDt = 2  'LE EXISTE FECHA INICIAL
                             ElseIf (INoDiasM >= NoDiasi) And (INoDiasM <= NoDiasF) Then
-                                iDt = 1 'LE EXISTE FECHA FINAL
+                                iDt = 2 'LE EXISTE FECHA FINAL
                             End If
                             '***************************************************************************
                             If iDt = 2 Then
@@ -309,7 +307,7 @@ Partial Public Class ClsFuncionesTK
 
                                     If MessageBox.Show("La operación esta siendo utilizada en la orden: " & OrdenF & " Serie: " & SERIE & _
                                                             vbCr & vbCr & "Con el Producto: " & C_Pro & " " & C_Pro_D & vbCr & "Fecha Inicial de Producción: " & FInicial.ToString("dd/MM/yyyy") & " Ciclo Inicial: " & Trim(Str(TInicial)) & _
-                                                            vbCr & "Fecha Final  de  Producción: " & FFinal.ToString("dd/MM/yyyy") & " Ciclo Final: " & Trim(Str(TFinal)) & vbCr & "Desea Programar la orden? " & vbCr & vbCr & "Nota: si responde que no, ningún cambio se realizara ... ", "Atención", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button3) = MsgBoxResult.Yes Then
+                                                            vbCr & "Fecha Final  de  Producción: " & FFinal.ToString("dd/MM/yyyy") & " Ciclo Final: " & Trim(Str(TFinal)) & vbCr & "Desea Programar la orden? " & vbCr & vbCr & "Nota: si responde que no, ningún cambio se realizara ... ", "Atención", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = MsgBoxResult.Yes Then
                                         'LE A AGREGADO EL REGISTRO
                                         Dim Fila_Mov As DataRow = ORDENMOV.NewRow()
                                         Fila_Mov("IDENT") = Ident

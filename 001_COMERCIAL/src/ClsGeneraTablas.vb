@@ -34,7 +34,7 @@ Public Class ClsGeneraTablas
             "cat_sustitutos.*",
             "cat_unidades.*",
             "dias_no_laborales.dbf",
-            "doc_embarque.dbf",
+            "doc_embarque.*",
             "estruc_producto.*",
             "fecha_cliente.*",
             "grupos.*",
@@ -69,7 +69,7 @@ Public Class ClsGeneraTablas
             "tblconceptostk.*",
             "tblconfiguraciontk.*",
             "tblcostosetks.*",
-            "tblcostosgraltk.",
+            "tblcostosgraltk.*",
             "tblcostunidmtks.*",
             "tbldetallecostostk.*",
             "tblmaxmintk.*",
@@ -90,7 +90,32 @@ Public Class ClsGeneraTablas
             "tblprorrateoop.*",
             "tblmovcostos.*",
             "tblcapamov.*",
-            "tblReservado.*"}
+            "tblReservado.*",
+            "subproducto.*",
+            "tblActualiza.*",
+            "tblasignacion.*",
+            "tbloperarios.*",
+            "tblActividades.*",
+            "tblMarbetes.*",
+            "tblcapturaoper.*",
+            "tblFormulas.*",
+            "tblEtiqueta.*",
+            "tblCupones.*",
+            "tblMovExt.*",
+            "tblcalendario.*",
+            "tblDepartamentos.*",
+            "tblConceptos_Improductivos.*",
+            "tblBitacora_Cupones.*",
+            "tblfactorserv.*",
+            "tblDistribucion.*",
+            "tblcostoclasif.*",
+            "tblNombreFormula.*",
+            "tblvalorformula.*",
+            "tblplaneamov.*",
+            "tblAsignaGto.*",
+            "tblEstrucCaracteristicas.*",
+            "tblFormulaDocto.*",
+            "tblbitacora.*"}
         Dim strPatron As String = Nothing
         Dim filename As String = Nothing
 
@@ -665,7 +690,7 @@ Public Class ClsGeneraTablas
             Me.Genera_Archivo(StrRutaDatos, "\tblFormulaDocto.dbf", BytesArchivo, "dbf")
         End If
 
-        If System.IO.File.Exists(StrRutaDatos & "\tblbitacora.dbf") = True Then
+        If System.IO.File.Exists(StrRutaDatos & "\tblbitacora.dbf") = False Then
             Dim BytesArchivoN As Byte() = My.Resources.tblbitacora
             Me.Genera_Archivo(StrRutaDatos, "\tblbitacora.dbf", BytesArchivoN, "dbf")
         End If

@@ -264,4 +264,19 @@ Public Class InicioTests
         Assert.Equal(1, dts.DevuelveDTS("top 1 *", "tbl00001tk", "", 2).Tables(0).Rows.Count)
         Assert.Equal("NULL", dts.DevuelveValor("clave", "tbl00001tk", "WHERE iduser=-1", "S"))
     End Sub
+
+    ' Al abrir una empresa de AdminPAQ (FrmGen001_Empresas) GeneraTablasAdminPAQ escribe las tablas que faltan
+    ' en la carpeta de datos: la bitácora que ya está ahí conserva sus registros.
+    <Fact>
+    Public Sub AbrirEmpresaAdminPaqConservaLaBitacora()
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "datosAdminPaq")
+        IO.Directory.CreateDirectory(carpeta)
+        Try
+            IO.File.WriteAllText(carpeta & "\tblbitacora.dbf", "registro del 14/05/2026")
+            Call New ClsGeneraTablas().GeneraTablasAdminPAQ(carpeta)
+            Assert.Equal("registro del 14/05/2026", IO.File.ReadAllText(carpeta & "\tblbitacora.dbf"))
+        Finally
+            IO.Directory.Delete(carpeta, True)
+        End Try
+    End Sub
 End Class

@@ -23,6 +23,7 @@ Public Class ClsInfoCW
         End If
 
         If Not regkey Is Nothing Then
+            Try
             ' 0 is the base directory, 1 the data directory and 2 the reports directory. Any other
             ' opcion returns an empty string. A missing value under an existing key throws at
             ' ToString.
@@ -37,7 +38,9 @@ Public Class ClsInfoCW
             If opcion = 2 Then
                 strltoret = regkey.GetValue("DIRECTORIOREPORTES").ToString
             End If
-            regkey.Close()
+            Finally
+                regkey.Close()
+            End Try
         End If
         regkey = Nothing
         infcw = strltoret
@@ -50,7 +53,7 @@ Public Class ClsInfoCW
             ' Either missing closes the companies form.
             strcadprog = infcw(1, "AdminPAQ")
                 If strcadprog = "" Then
-                MessageBox.Show("No se encuentra instalado el AdminPAQ", "Atención", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+                MessageBox.Show("No se encuentra instalado el AdminPAQ", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     frmGen001_Empresas.Close()
                 Else
                     strcarruta = infcw(2, "AdminPAQ")

@@ -64,8 +64,13 @@ Public Class ClsManttoTablas
                     Dim Servicetks = New ServicioPRINOVIOClient(Binding, endpoint)
                     Binding.MaxReceivedMessageSize = 2147483642
 
-                    Servicetks.Operacion(OdbConnection.ruta, cadena)
-                    Servicetks.Close()
+                    Try
+                        Servicetks.Operacion(OdbConnection.ruta, cadena)
+                        Servicetks.Close()
+                    Catch
+                        Servicetks.Abort()
+                        Throw
+                    End Try
                 Else
                     conn = OdbConnection.getConnection
                     conn.Open()
@@ -93,8 +98,8 @@ Public Class ClsManttoTablas
     End Sub
     Sub bitacora(ByVal folio As Integer, ByVal operacionArg As String, ByVal modulo As String)
         Dim diaActual As Date = Now.Date
-        Dim horaActual As String = DateTime.Now.ToString("hh:mm") & IIf(Now.Hour > 12, " PM", " AM")
-        Dim cadena As String = "insert into tblbitacora(folio,operacion,modulo,fecha,hora,iduser)VALUES(" & folio & ",'" & operacionArg & "','" & modulo & "','" & diaActual.ToString("yyyy-MM-dd") & "','" & horaActual & "'," & FrmPrincipal.Susuario & ")"
+        Dim horaActual As String = DateTime.Now.ToString("hh:mm") & IIf(Now.Hour >= 12, " PM", " AM")
+        Dim cadena As String = "insert into tblbitacora(folio,operacion,modulo,fecha,hora,iduser)VALUES(" & folio & ",'" & EscapaTexto(operacionArg) & "','" & EscapaTexto(modulo) & "','" & diaActual.ToString("yyyy-MM-dd") & "','" & horaActual & "'," & FrmPrincipal.Susuario & ")"
         Me.operacion(cadena)
     End Sub
 
@@ -182,12 +187,12 @@ Public Class ClsManttoTablas
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     operacion("UPDATE SEGUIMIENTO SET ESTADO=" & EstadoR & ", DEPTO='" & sDepartamento & "', FECHA=" & "{^" & FechaServer.ToString("yyyy/MM/dd HH:mm:ss") & "}" & ", OBSERVACIO=" & observacioR & ", ETIQUETAS=" & EtiquetasR & ", AGRUPA_LOT=" & agrupa_LotR & " WHERE CFOLIO=" & folioR & " and tipodoc='" & sTipoDoc & "' and serie='" & sSerieDoc & "' and partida=" & iPartida)
                 Else
-                    If EtiquetasR = ".T." Then
+                    If EtiquetasR = ".T." OrElse EtiquetasR = "1" Then
                         EtiquetasR = "1"
                     Else
                         EtiquetasR = "0"
                     End If
-                    If agrupa_LotR = ".T." Then
+                    If agrupa_LotR = ".T." OrElse agrupa_LotR = "1" Then
                         agrupa_LotR = "1"
                     Else
                         agrupa_LotR = "0"
@@ -209,13 +214,20 @@ Public Class ClsManttoTablas
         oTempo = New CLSLlenaControl
         FechaServer = oTempo.FechaServer()
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-            operacion("Insert into Log_Reprograma (Usuario, Orden, Producto, Motivo, Tipo_Rep, Horas_Ext, Orden_mov, Fecha) VALUES ('" & sUsuario & "','" & sOrden & "'," & iId_Produ01B & "," & iMotivo_Reprog & "," & bTipo_Reprogramacion & "," & dHoras_ext & ",'" & sOrden_Mov & "'," & "{^" & FechaServer.ToString("yyyy/MM/dd HH:mm:ss") & "}" & ")")
+            operacion("Insert into Log_Reprograma (Usuario, Orden, Producto, Motivo, Tipo_Rep, Horas_Ext, Orden_mov, Fecha) VALUES ('" & EscapaTexto(sUsuario) & "','" & EscapaTexto(sOrden) & "'," & iId_Produ01B & "," & iMotivo_Reprog & "," & bTipo_Reprogramacion & "," & dHoras_ext & ",'" & EscapaTexto(sOrden_Mov) & "'," & "{^" & FechaServer.ToString("yyyy/MM/dd HH:mm:ss") & "}" & ")")
         Else
-            operacion("Insert into Log_Reprograma (Usuario, Orden, Producto, Motivo, Tipo_Rep, Horas_Ext, Orden_mov, Fecha) VALUES ('" & sUsuario & "','" & sOrden & "'," & iId_Produ01B & "," & iMotivo_Reprog & "," & bTipo_Reprogramacion & "," & dHoras_ext & ",'" & sOrden_Mov & "','" & FechaServer.ToString("yyyyMMdd HH:mm:ss") & "')")
+            operacion("Insert into Log_Reprograma (Usuario, Orden, Producto, Motivo, Tipo_Rep, Horas_Ext, Orden_mov, Fecha) VALUES ('" & EscapaTexto(sUsuario) & "','" & EscapaTexto(sOrden) & "'," & iId_Produ01B & "," & iMotivo_Reprog & "," & bTipo_Reprogramacion & "," & dHoras_ext & ",'" & EscapaTexto(sOrden_Mov) & "','" & FechaServer.ToString("yyyyMMdd HH:mm:ss") & "')")
         End If
 
     End Sub
 
+
+    Private Function EscapaTexto(ByVal texto As String) As String
+        If OdbConnection.sTipoSistema = "AdminPAQ" Then
+            Return Replace(texto, "'", "'+CHR(39)+'")
+        End If
+        Return Replace(texto, "'", "''")
+    End Function
 
     Public Sub New()
 

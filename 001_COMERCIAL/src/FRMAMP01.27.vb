@@ -73,7 +73,7 @@ Partial Public Class FrmAmp01
                     If sTipoSistema = "AdminPAQ" Then
                         DgvComponente.Item(5, i).Value = FormatNumber(iclsDevuelveDts.DevuelveValor("sum(IIF(cAfectae01=1,cUnidades,IIF(cAfectae01=2,0-cUnidades,0)))", "mgw10010",
                                                                                                  "where cIdProdu01=" & iIdProducto & " And (CAFECTAD02 = 1) and cfecha<={^" & dtpfechaMov.Value.ToString("yyyy/MM/dd") & "} and cidalmacen=" & idalma, "I"), iDecimalesUnidades)
-                        If DgvComponente.Item(0, i).Value <> iclsDevuelveDts.DevuelveValor("cabrevia01", "MGW10005 M05 inner join MGW10026 M26 on M05.CIDUNIDA01=M26.CIDUNIDAD", "where CCODIGOP='" & DgvComponente.Item(1, i).Value & "'", "S") Then
+                        If DgvComponente.Item(0, i).Value <> iclsDevuelveDts.DevuelveValor("cabrevia01", "MGW10005 M05 inner join MGW10026 M26 on M05.CIDUNIDA01=M26.CIDUNIDAD", "where CCODIGOP01='" & DgvComponente.Item(1, i).Value & "'", "S") Then
                             If idecu <> 0 Then
                                 DgvComponente.Item(12, i).Value = FormatNumber(CDbl(DgvComponente.Item(13, i).Value) / idecu, iDecimal)
                             End If
@@ -103,15 +103,15 @@ Partial Public Class FrmAmp01
             Dim mensaje As String
             mensaje = ""
             For ren = 0 To DgvEntradas.Rows.Count - 1
-                Dim iIdProductoT As String = iclsDevuelveDts.DevuelveValor(IIf(sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(sTipoSistema = "AdminPAQ", "mgw10005", "admproductos"), IIf(sTipoSistema = "AdminPAQ", "where ccodigop01='" & DgvEntradas.Item(2, ren).Value & "'", "where ccodigoproducto='" & DgvEntradas.Item(2, ren).Value & "'"), "I")
-                Dim idalmaT As String = iclsDevuelveDts.DevuelveValor("cidalmacen", IIf(sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), IIf(sTipoSistema = "AdminPAQ", "WHERE ccodigoa01='" & DgvEntradas.Item(4, ren).Value & "'", "where CCODIGOALMACEN='" & DgvEntradas.Item(4, ren).Value & "'"), "I")
+                Dim iIdProductoT As String = iclsDevuelveDts.DevuelveValor(IIf(sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(sTipoSistema = "AdminPAQ", "mgw10005", "admproductos"), IIf(sTipoSistema = "AdminPAQ", "where ccodigop01='" & DgvEntradas.Item(0, ren).Value & "'", "where ccodigoproducto='" & DgvEntradas.Item(0, ren).Value & "'"), "I")
+                Dim idalmaT As String = iclsDevuelveDts.DevuelveValor("cidalmacen", IIf(sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), IIf(sTipoSistema = "AdminPAQ", "WHERE ccodigoa01='" & DgvEntradas.Item(7, ren).Value & "'", "where CCODIGOALMACEN='" & DgvEntradas.Item(7, ren).Value & "'"), "I")
 
                 If sTipoSistema = "AdminPAQ" Then
                     sTipoCapa = iclsDevuelveDts.DevuelveValor("ccontrol01", "mgw10005", "where ccodigop01='" & DgvEntradas.Item(0, ren).Value & "'", "I")
                 Else
                     sTipoCapa = iclsDevuelveDts.DevuelveValor("CCONTROLEXISTENCIA", "admProductos", "where CCODIGOPRODUCTO='" & DgvEntradas.Item(0, ren).Value & "'", "I")
                 End If
-                Dim idcapa As Integer
+                Dim idcapa As Integer = 0
                 Dim uexist As Double
 
                 If sTipoCapa = "17" Or sTipoCapa = "9" Then
@@ -134,11 +134,11 @@ Partial Public Class FrmAmp01
                 Else
 
                     If sTipoSistema = "AdminPAQ" Then
-                        uexist = iclsDevuelveDts.DevuelveValor("sum(IIF(cAfectaE01=1,cUnidades,IIF(cAfectaE01=2,0-cUnidades else 0 end )", "admMovimientos",
-                          "where cIdProducto=" & iIdProductoT & " And (cAfectadoInventario = 1) and cfecha<='" & dtpfechaMov.Value.ToString("yyyyMMdd") & "' and cidalmacen=" & DgvEntradas.Item(4, ren).Value, "I")
+                        uexist = iclsDevuelveDts.DevuelveValor("sum(IIF(cAfectae01=1,cUnidades,IIF(cAfectae01=2,0-cUnidades,0)))", "mgw10010",
+                          "where cIdProdu01=" & iIdProductoT & " And (CAFECTAD02 = 1) and cfecha<={^" & dtpfechaMov.Value.ToString("yyyy/MM/dd") & "} and cidalmacen=" & idalmaT, "I")
                     Else
                         uexist = iclsDevuelveDts.DevuelveValor("sum( case when cAfectaExistencia=1 then cUnidades when cAfectaExistencia=2 then 0-cUnidades else 0 end )", "admMovimientos",
-                        "where cIdProducto=" & iIdProductoT & " And (cAfectadoInventario = 1) and cfecha<='" & dtpfechaMov.Value.ToString("yyyyMMdd") & "' and cidalmacen=" & DgvEntradas.Item(5, ren).Value, "I")
+                        "where cIdProducto=" & iIdProductoT & " And (cAfectadoInventario = 1) and cfecha<='" & dtpfechaMov.Value.ToString("yyyyMMdd") & "' and cidalmacen=" & idalmaT, "I")
                     End If
 
                 End If
@@ -148,13 +148,14 @@ Partial Public Class FrmAmp01
                     uexist = uexist / ivalidaCoeficiente
                 End If
 
-                If uexist < CDbl(DgvEntradas.Item(6, ren).Value) Then
+                If uexist < CDbl(DgvEntradas.Item(2, ren).Value) Then
                     mensaje = mensaje & Trim(DgvEntradas.Item(3, ren).Value) & " " & Trim(DgvEntradas.Item(5, ren).Value) & Chr(13)
                 End If
 
             Next
 
             If mensaje <> "" Then
+                MessageBox.Show(mensaje)
                 DgvEntradas.Rows.Clear()
                 Exit Sub
             End If
@@ -175,9 +176,9 @@ Partial Public Class FrmAmp01
                 btnMulti.Visible = False
             End If
         Else
-            If e.ColumnIndex = 4 Then
+            If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
 
-                If dgvCapaMulti.Item(3, e.RowIndex).Value = "0" Then
+                If dgvCapaMulti.Item(5, e.RowIndex).Value = "0" Then
                     dgvCapaMulti.Item(0, e.RowIndex).Value = My.Resources.Resources.si
                     dgvCapaMulti.Item(5, e.RowIndex).Value = "1"
                     txtCantMulti.Text = CInt(txtCantMulti.Text) + 1

@@ -15,10 +15,10 @@ Partial Public Class FrmApt01
             If CmbOrdPro.Text <> "" And TxtProd.Text <> "" Then
                 If txtPwd.Text = "" Then
                     Dim planeadoPadre = iclsDevuelveDts.DevuelveValor("producir", "planea_produccion",
-                                                                      "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc) = '" & CmbOrdPro.Text & "' AND Padre='0'", "S")
+                                                                      "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc) = '" & CmbOrdPro.Text.Replace("'", "''") & "' AND Padre='0'", "S")
 
                     Dim entradaPadre = iclsDevuelveDts.DevuelveValor("ent_prod", "planea_produccion",
-                                                                      "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc) = '" & CmbOrdPro.Text & "' AND Padre='0'", "S")
+                                                                      "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc) = '" & CmbOrdPro.Text.Replace("'", "''") & "' AND Padre='0'", "S")
 
                     Dim UsuarioSol = FrmPrincipal.SNomusuario
 
@@ -45,7 +45,7 @@ Partial Public Class FrmApt01
                             End If
                         Else
                             'Reviso si el Planeado se termino
-                            Dim planea__padre_cerrar = iclsDevuelveDts.DevuelveValor("case when ent_prod < producir then 1 else 0 end as cerrar", "planea_produccion", "RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)+ '->' + tipodoc)='" & CmbOrdPro.Text & "' AND idprodu01=" & idprod, "S")
+                            Dim planea__padre_cerrar = iclsDevuelveDts.DevuelveValor("case when ent_prod < producir then 1 else 0 end as cerrar", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)+ '->' + tipodoc)='" & CmbOrdPro.Text & "' AND idprodu01=" & idprod, "S")
 
                             If planea__padre_cerrar = True Then
                                 Dim planeadoPadre = iclsDevuelveDts.DevuelveValor("producir", "planea_produccion",
@@ -60,7 +60,7 @@ Partial Public Class FrmApt01
                             End If
                         End If
                         Dim fecha As Date = FormatDateTime(Now, DateFormat.LongDate)
-                        Dim planea__produccion_hijo_cerrar = iclsDevuelveDts.DevuelveDTS("ident,seccion,codigo", "planea_produccion", "WHERE ALLTRIM(STR(orden)) + ALLTRIM(folio)='" + CmbOrdPro.Text + "' AND idprodu01=" + idprod + " AND Serie=" + txtSerie.Text).Tables(0)
+                        Dim planea__produccion_hijo_cerrar = iclsDevuelveDts.DevuelveDTS("ident,seccion,codigo", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc)='" + CmbOrdPro.Text.Replace("'", "''") + "' AND idprodu01=" + idprod + " AND Serie=" + CInt(txtSerie.Text).ToString()).Tables(0)
                         For i = 0 To planea__produccion_hijo_cerrar.Rows.Count - 1
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 iclsManttoTablas.operacion("UPDATE planea_produccion SET Fcierre=" + fecha.ToString("{^yyyy/MM/dd}") + ",Estado=1 WHERE ident=" & planea__produccion_hijo_cerrar.Rows(i).Item("ident"))
@@ -134,7 +134,7 @@ Partial Public Class FrmApt01
     End Sub
     Private Sub cerrarHijo(ByRef codigo As String)
         Dim fecha As Date = FormatDateTime(Now, DateFormat.LongDate)
-        Dim planea__produccion_hijo_cerrar = iclsDevuelveDts.DevuelveDTS("ident,seccion,codigo", "planea_produccion", "WHERE ALLTRIM(STR(orden)) + ALLTRIM(folio)='" + CmbOrdPro.Text + "' AND padre='" + codigo + "'").Tables(0)
+        Dim planea__produccion_hijo_cerrar = iclsDevuelveDts.DevuelveDTS("ident,seccion,codigo", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc)='" + CmbOrdPro.Text.Replace("'", "''") + "' AND padre='" + codigo + "'").Tables(0)
         For i = 0 To planea__produccion_hijo_cerrar.Rows.Count - 1
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 iclsManttoTablas.operacion("UPDATE planea_produccion SET Fcierre=" + fecha.ToString("{^yyyy/MM/dd}") + ",Estado=1 WHERE ident=" & planea__produccion_hijo_cerrar.Rows(i).Item("ident"))
@@ -183,8 +183,11 @@ Partial Public Class FrmApt01
 
                 If resultado = 1 Then
                     iclsFuncionesSDK.iniciaSDK()
-                    cargar()
-                    iclsFuncionesSDK.terminaSDK()
+                    Try
+                        cargar()
+                    Finally
+                        iclsFuncionesSDK.terminaSDK()
+                    End Try
 
                     If dgvEntradas2.RowCount > 0 Then
                         cargaMovAdmin()

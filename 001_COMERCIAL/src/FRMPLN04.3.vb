@@ -94,7 +94,7 @@ Partial Public Class FRMPLN04
             Else
                 AgrupaPedidos = AgregaMovimientos()
 
-                If AgrupaPedidos = 0 Then
+                If AgrupaPedidos = 0 OrElse AgrupaPedidos = 33 Then
 
                     'Segunda Parte Eliminar pedidos no requeridos
 
@@ -163,8 +163,8 @@ Partial Public Class FRMPLN04
                 For Each Movimiento As CLSMovimiento In iMovimientos
                     If row("ccodigop01").ToString.Trim = Movimiento.lCodProdSer.Trim Then
                         enMovimientoStock = Movimiento.idMovimiento
-                        Dim iauxiliar As Integer = Movimiento.lUnidades
-                        iauxiliar += CInt(row.Item("CUNIDADES").ToString)
+                        Dim iauxiliar As Double = Movimiento.lUnidades
+                        iauxiliar += CDbl(row.Item("CUNIDADES").ToString)
                         Movimiento.Update(iCLSDocumento.getLlaveDocumento, "CUNIDADES", iauxiliar.ToString)
 
                         ICLSManttoTablas.operacion("INSERT INTO TBL00005tk (ociddocum, ocidmovim,dciddocum, dcidmovim, fecha, usuario) " _

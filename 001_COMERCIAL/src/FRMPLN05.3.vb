@@ -22,12 +22,15 @@ Partial Public Class FRMPLN05
             If hijo.padres.Contains(codigoPadre) Then
                 Dim cidmovim01Agrupado As Decimal = Nothing
                 ' When several cidocum01 entries occur in hijo.cidmovim01, the last one wins. When
-                ' none occur, the value stays 0.
+                ' none occur, the child is skipped.
                 For y = 0 To cidocum01.Count - 1
                     If hijo.cidmovim01.Contains(cidocum01(y)) Then
                         cidmovim01Agrupado = cidocum01(y)
                     End If
                 Next
+                If Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado) < 0 Then
+                    Continue For
+                End If
                 hijo.idProducto = idProductoAgregar
                 hijo.codigoPadre = codigoPadre
 

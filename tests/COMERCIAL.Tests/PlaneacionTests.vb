@@ -382,6 +382,51 @@ Public Class PlaneacionTests
         BorraPedidos()
     End Sub
 
+    ' Agrupación de órdenes (FRMPLN05): MP002 va bajo PT001 en el pedido 9644 y bajo PT9645 en el 9645, y sólo en
+    ' éste lleva a MP9646; marcar las dos partidas agrupa sin aviso y lista sus cuatro componentes.
+    <Fact>
+    Public Sub AgrupacionConUnNietoSoloEnOtroPedidoListaSusComponentes()
+        AbreEmpresaDemo()
+        BorraPedidosConNieto()
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9645, 'PT9645', 'PRODUCTO 9645'), (9646, 'MP9646', 'MATERIA 9646')")
+        For Each folio As Integer In {9644, 9645}
+            Dim producto As Integer = If(folio = 9644, 1, 9645), padre As String = If(folio = 9644, "PT001", "PT9645")
+            Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
+            Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, @p1, 2.5)", folio, producto)
+            Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (@p0, 20, 'P', '', 1)", folio)
+            Sql("INSERT INTO planea_produccion (padre, codigo, producto, idprodu01, seccion, sufijo, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc, cnombrep01, totalprod, proceso) " &
+                "VALUES ('0', @p1, @p1, @p2, 1, 1, @p0, '', @p0, 0, 'P', '', @p1, 2.5, ''), (@p1, 'MP002', 'MP002', 3, 2, 2, @p0, '', @p0, 0, 'P', '', 'MATERIA PRIMA DOS', 1.25, '')", folio, padre, producto)
+        Next
+        Sql("INSERT INTO planea_produccion (padre, codigo, producto, idprodu01, seccion, sufijo, orden, folio, cidmovim01, movdestino, tipodoc, seriedoc, cnombrep01, totalprod, proceso) " &
+            "VALUES ('MP002', 'MP9646', 'MP9646', 9646, 2, 3, 9645, '', 9645, 0, 'P', '', 'MATERIA 9646', 0.5, '')")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FRMPLN05
+            frm.Show()
+            Dim bw As ComponentModel.BackgroundWorker = CType(Campo(frm, "BW"), ComponentModel.BackgroundWorker)
+            Espera(Function() CType(Campo(frm, "dttDatos"), DataTable).Rows.Count > 0 AndAlso Not bw.IsBusy)
+            Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+            Dim pedidos As DataGridView = CType(Campo(frm, "dgvPedidos"), DataGridView)
+            Dim detalles As DataGridView = CType(Campo(frm, "dgvDetalles"), DataGridView)
+            For Each folio As String In {"9644", "9645"}
+                pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio).Cells(0)
+                Llama(frm, "dgvPedidos_SelectionChanged", pedidos, EventArgs.Empty)
+                detalles.Rows(0).Cells("Agregar").Value = True
+                Llama(detalles, "OnCellClick", New DataGridViewCellEventArgs(4, 0))
+            Next
+            Assert.Empty(avisos)
+            Assert.Equal({"MP002", "MP9646", "PT001", "PT9645"}, CType(Campo(frm, "dgvComponentes"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(c) c).ToArray)
+        End Using
+        BorraPedidosConNieto()
+    End Sub
+
+    Private Shared Sub BorraPedidosConNieto()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9644, 9645)")
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (9644, 9645)")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9644, 9645)")
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (9644, 9645)")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9645, 9646)")
+    End Sub
+
     Private Shared Sub BorraPedidos()
         Sql("DELETE FROM planea_produccion WHERE orden IN (9628, 9629)")
         Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (9628, 9629)")

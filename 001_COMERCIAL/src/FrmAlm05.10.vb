@@ -16,6 +16,8 @@ Partial Public Class FrmAlm05
     Private Sub dgvExistencias_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvExistencias.CellClick
         Dim Presupuesto As cSustitutos = New cSustitutos
 
+        If e.RowIndex < 0 Then Exit Sub
+
         If dgvExistencias.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.SkyBlue Then
             For i As Integer = 0 To lSustitutos.Count - 1
                 If lSustitutos(i).sCodigoP = dgvExistencias.Item(1, e.RowIndex).Value Then
@@ -93,7 +95,7 @@ Partial Public Class FrmAlm05
                         Dim bCantidadIgual As Boolean = (CDbl(dtProd.Rows(index).Item(4)) = CDbl(dtProd.Rows(index).Item(5)))
                         Dim nCantidad As Double
                         If bCantidadIgual = False Then
-                            nCantidad = CDbl(dtProd.Rows(index).Item(2)) - CDbl(dtProd.Rows(index).Item(4))
+                            nCantidad = CDbl(dtProd.Rows(index).Item(5))
                         Else
                             nCantidad = CDbl(dtProd.Rows(index).Item(4))
                         End If

@@ -472,6 +472,37 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' FrmAlm05 con la fecha libre (configuración 46) y la orden 9440 ya entregada en parte (2 de 5): la
+    ' fecha del movimiento se puede cambiar y la orden elegida pide lo pendiente (3).
+    <Fact>
+    Public Sub MovimientosEnAutomaticoPidenLoPendienteDeLaOrden()
+        AbreEmpresaDemo()
+        SiembraOrdenAutomatica()
+        Sql("UPDATE planea_produccion SET ent_prod=2 WHERE orden=9440 AND codigo='PT001'")
+        Sql("UPDATE tblconfiguraciontk SET validar=1 WHERE ident=46 AND ctipodoc=101")
+        Dim usuario As String = COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario
+        COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = "9440"
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm05
+                    frm.Show()
+                    Espera(Function() Not frm.bkwMovAlmacen.IsBusy)
+                    Assert.True(frm.dtpfechaMov.Enabled)
+                    Using EligeEnBusqueda("9440->OP", avisos)
+                        Llama(frm, "btnOrdProd_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.True(frm.dgvComponente.RowCount = 1, String.Join(" | ", avisos))
+                    Assert.Equal(3.0, CDbl(frm.dgvComponente.Item(8, 0).Value))
+                End Using
+            End Sub)
+        Finally
+            COMERCIAL.My.MyProject.Forms.FrmPrincipal.Susuario = usuario
+            Sql("UPDATE tblconfiguraciontk SET validar=0 WHERE ident=46 AND ctipodoc=101")
+            BorraOrdenAutomatica()
+        End Try
+    End Sub
+
     ' Modificación seguimiento (FrmAlm03) desde el menú, en una empresa con identificador (tblconceptostk ident 3):
     ' el tipo, su concepto (F3) y el documento asentado después de "ultimo" (F3); luego, lo que sigue.
     Private Shared Sub AbreEnModificacionSeguimiento(tipo As Integer, concepto As String, ultimo As Integer, avisos As List(Of String), luego As Action(Of COMERCIAL.FrmAlm03))

@@ -33,7 +33,7 @@ Partial Public Class FrmAlm05
             'Validar: si se va dejar libre la fecha del movimiento
             Dim bFechLibr As Boolean = CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim)
             If bFechLibr = True Then
-                dtpfechaMov.Enabled = Not CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim)
+                dtpfechaMov.Enabled = CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim)
             Else
                 dtpfechaMov.Enabled = CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim)
             End If

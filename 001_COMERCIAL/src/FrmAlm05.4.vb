@@ -35,7 +35,7 @@ Partial Public Class FrmAlm05
                     ' The order key is orden+folio+'->'+tipodoc, with '_'+seriedoc added only when
                     ' the series is not empty. For example, orden 15, folio "A01", tipodoc "P" and
                     ' series "B" give "15A01->P_B". Without a series the key is "15A01->P".
-                    dtOrdProd = iclsDevuelveDts.DevuelveDTS("DISTINCT IIF(PP.seriedoc='',allTRIM(STR(PP.orden)) + allTRIM(folio + '->' + PP.tipodoc),allTRIM(STR(PP.orden)) + allTRIM(folio) + '->' + ALLTRIM(PP.tipodoc)+'_'+ALLTRIM(PP.seriedoc)) as codigo,cnombrep01 descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
+                    dtOrdProd = iclsDevuelveDts.DevuelveDTS("DISTINCT IIF(PP.seriedoc='',allTRIM(STR(PP.orden)) + allTRIM(folio) + '->' + ALLTRIM(PP.tipodoc),allTRIM(STR(PP.orden)) + allTRIM(folio) + '->' + ALLTRIM(PP.tipodoc)+'_'+ALLTRIM(PP.seriedoc)) as codigo,cnombrep01 descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
                                                        "Planea_Produccion as PP " &
                                                        "INNER JOIN Mgw10008 ON (PP.orden =Mgw10008.cfolio and PP.seriedoc=Mgw10008.cseriedo01) " &
                                                        "INNER JOIN seguimiento ON (PP.orden=seguimiento.cfolio and PP.tipodoc=seguimiento.tipodoc and PP.seriedoc=seguimiento.serie and VAL(SUBSTR(folio,2,2))=seguimiento.partida)",
@@ -89,7 +89,7 @@ Partial Public Class FrmAlm05
                                                    "Planea_Produccion",
                                                    "WHERE tipodoc='OP' and padre='0' AND serie=1 AND Cancel_vir=.F. and bcierrecos=.F. group by orden,folio,tipodoc,seriedoc,cnombrep01,ident", 5).Tables(0)
                 Else
-                    dtPedidos = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+'_'+LTRIM(RTRIM(seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,orden,folio,tipodoc",
+                    dtPedidos = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+'_'+LTRIM(RTRIM(seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,orden,folio,tipodoc",
                                                    "Planea_Produccion",
                                                    "WHERE tipodoc='OP' and padre='0' AND serie=1 AND Cancel_vir=0 and bcierrecos=0 group by orden,folio,tipodoc,seriedoc,cnombrep01,ident", 0).Tables(0)
                 End If
@@ -104,7 +104,7 @@ Partial Public Class FrmAlm05
 
             ' Adds top-level rows whose folio starts with X and whose estado is 0, with no
             ' document or concept filter. These rows are also placed by position.
-            Dim dtOrdProdTep As DataTable = iclsDevuelveDts.DevuelveDTS("DISTINCT RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) as lote,orden,folio,tipodoc", "Planea_Produccion", "WHERE folio like 'X%' AND padre='0' AND estado=0", 0).Tables(0)
+            Dim dtOrdProdTep As DataTable = iclsDevuelveDts.DevuelveDTS("DISTINCT RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) as lote,cnombrep01 descripcion,ident identificador,orden,folio,tipodoc", "Planea_Produccion", "WHERE folio like 'X%' AND padre='0' AND estado=0", 0).Tables(0)
             For i As Integer = 0 To dtOrdProdTep.Rows.Count - 1
                 dtOrdProd.Rows.Add(dtOrdProdTep.Rows(i).ItemArray)
             Next
@@ -148,12 +148,12 @@ Partial Public Class FrmAlm05
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     ' {/ /} is the FoxPro empty date, so only rows with no fcierre value are
                     ' listed.
-                    dtComponente = iclsDevuelveDts.DevuelveDTS("ALLTRIM(MGW10005.Cnombrep01),ALLTRIM(nombre),ident,ccodigop01,cantidad,cantidad-ent_prod as requerido",
+                    dtComponente = iclsDevuelveDts.DevuelveDTS("ALLTRIM(MGW10005.Cnombrep01),ALLTRIM(nombre) as nombre,ident,ccodigop01,cantidad,cantidad-ent_prod as requerido,Planea_Produccion.codigo,Planea_Produccion.Unidad,Planea_Produccion.salida_act,Planea_Produccion.Sufijo,Planea_Produccion.Padre",
                                                            "Planea_Produccion INNER JOIN MGW10005 ON Planea_Produccion.Idprodu01=MGW10005.Cidprodu01 INNER JOIN procesos ON planea_produccion.proceso=procesos.clave",
                                                            "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)+" & sOrdProdpma & "='" & CmbOrdPro.Text.Replace("'", "''") & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0",
                                                            5).Tables(0)
                 Else
-                    dtComponente = iclsDevuelveDts.DevuelveDTS("admProductos.Cnombreproducto,nombre,ident,ccodigoproducto,cantidad,cantidad-ent_prod as requerido",
+                    dtComponente = iclsDevuelveDts.DevuelveDTS("admProductos.Cnombreproducto,nombre,ident,ccodigoproducto,cantidad,cantidad-ent_prod as requerido,Planea_Produccion.codigo,Planea_Produccion.Unidad,Planea_Produccion.salida_act,Planea_Produccion.Sufijo,Planea_Produccion.Padre",
                                                            "Planea_Produccion INNER JOIN admProductos ON Planea_Produccion.Idprodu01=admProductos.Cidproducto INNER JOIN procesos ON planea_produccion.proceso=procesos.clave",
                                                            "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+" & sOrdProdpma & "='" & CmbOrdPro.Text.Replace("'", "''") & "' AND CTIPOPRODUCTO <> 2 AND Estado=0 AND Movdestino=0",
                                                            4).Tables(0)

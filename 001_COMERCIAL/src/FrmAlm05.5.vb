@@ -89,6 +89,10 @@ Partial Public Class FrmAlm05
                     OdbConnection.GCondicion = "WHERE " & sT & " AND Ciddocum01 = 33 AND "
                 Else
                     sT = ICLSLlenacontrol.ElaboraFiltro(FrmPrincipal.Susuario, "CCODIGOCONCEPTO", "'", "")
+                    If sT = "0" Then
+                        MsgBox("Debes de configurar los permisos de asignación de usuarios por concepto, en el apartado configuración general", MsgBoxStyle.Exclamation)
+                        Return
+                    End If
                     OdbConnection.GCondicion = "WHERE " & sT & " AND CIDDOCUMENTODE = 33 AND "
                 End If
             End If
@@ -96,12 +100,14 @@ Partial Public Class FrmAlm05
         ' The dialog hands back its choice through shared fields on FrmGen002_Busquedas, read just
         ' below.
         IClsConfiguraControl.BuscaF3(cControlTxt, 117, 102, Nothing)
-        If sMovimiento = "Entrada" Then
-            txtConcepEnt.Text = FrmGen002_Busquedas.GDescripcion
-            sCodConE = FrmGen002_Busquedas.GCodigo
-        Else
-            txtConcepSal.Text = FrmGen002_Busquedas.GDescripcion
-            sCodConS = FrmGen002_Busquedas.GCodigo
+        If FrmGen002_Busquedas.GCodigo <> "" Then
+            If sMovimiento = "Entrada" Then
+                txtConcepEnt.Text = FrmGen002_Busquedas.GDescripcion
+                sCodConE = FrmGen002_Busquedas.GCodigo
+            Else
+                txtConcepSal.Text = FrmGen002_Busquedas.GDescripcion
+                sCodConS = FrmGen002_Busquedas.GCodigo
+            End If
         End If
         Me.CmbOrdPro.Focus()
     End Sub

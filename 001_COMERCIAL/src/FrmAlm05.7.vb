@@ -17,9 +17,9 @@ Partial Public Class FrmAlm05
             Dim existeComp As Integer
             Dim sMobDepos As String
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                existeComp = iclsDevuelveDts.DevuelveValor("count(PT.cnombrep01)", "planea_produccion PP INNER JOIN mgw10005 PT ON PP.idprodu01=PT.cidprodu01", "WHERE IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) = '" & txtOrdProd.Text & "' AND PT.ccontrol01 in (17,9,4,3)", "I")
+                existeComp = iclsDevuelveDts.DevuelveValor("count(PT.cnombrep01)", "planea_produccion PP INNER JOIN mgw10005 PT ON PP.idprodu01=PT.cidprodu01", "WHERE IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) = '" & txtOrdProd.Text.Replace("'", "'+CHR(39)+'") & "' AND PT.ccontrol01 in (17,9,4,3)", "I")
             Else
-                existeComp = iclsDevuelveDts.DevuelveValor("count(PT.CNOMBREPRODUCTO)", "planea_produccion PP INNER JOIN admProductos PT on PP.idprodu01=PT.CIDPRODUCTO", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & txtOrdProd.Text & "' and CCONTROLEXISTENCIA in(17,9,4,3)", "I")
+                existeComp = iclsDevuelveDts.DevuelveValor("count(PT.CNOMBREPRODUCTO)", "planea_produccion PP INNER JOIN admProductos PT on PP.idprodu01=PT.CIDPRODUCTO", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & txtOrdProd.Text.Replace("'", "''") & "' and CCONTROLEXISTENCIA in(17,9,4,3)", "I")
             End If
             If existeComp > 0 Then
                 MsgBox("Es imposible realizar movimientos en automáticos. Debido a que alguno de sus componentes o materias prima, tiene asignados el concepto criterio de control (Lotes, series, pedimentos y características)")
@@ -78,11 +78,11 @@ Partial Public Class FrmAlm05
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             dtsPrSal = iclsDevuelveDts.DevuelveDTS("m5.ccodigop01,m5.cnombrep01,m5.Cidprodu01," & dColPyMSal & ",pp.Salida_act,m26.Cabrevia01,pp.padre,pp.codigo,pp.seccion,pp.Ident,pp.reservado,cantidad_u", "planea_produccion pp INNER JOIN Mgw10005 m5 ON pp.idprodu01 = m5.cidprodu01 " &
                                                                                                             " INNER JOIN Mgw10026 m26 ON pp.unidad=m26.Cidunidad",
-                                                                                                                "WHERE alltrim(str(pp.orden)) + allTRIM(pp.folio) + '->' + alltrim(tipodoc)+" & sOrdProd & "='" & CmbOrdPro.Text.Trim & "' AND pp.Padre='" & idPadre & "' AND (pp.seccion>=3 and pp.seccion<7)").Tables(0)
+                                                                                                                "WHERE alltrim(str(pp.orden)) + allTRIM(pp.folio) + '->' + alltrim(tipodoc)+" & sOrdProd & "='" & CmbOrdPro.Text.Trim.Replace("'", "'+CHR(39)+'") & "' AND pp.Padre='" & idPadre & "' AND (pp.seccion>=3 and pp.seccion<7)").Tables(0)
                         Else
                             dtsPrSal = iclsDevuelveDts.DevuelveDTS("m5.CCODIGOPRODUCTO,m5.CNOMBREPRODUCTO,m5.CIDPRODUCTO," & dColPyMSal & ",pp.Salida_act,m26.CABREVIATURA,pp.padre,pp.codigo,pp.seccion,pp.Ident,pp.reservado,cantidad_u", "planea_produccion pp INNER JOIN admProductos m5 ON pp.idprodu01 = m5.CIDPRODUCTO " &
                                                                                                             "INNER JOIN admUnidadesMedidaPeso m26 ON pp.unidad=m26.CIDUNIDAD",
-                                                                                                                "WHERE LTRIM(RTRIM(str(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(tipodoc))+" & sOrdProd & "='" & CmbOrdPro.Text.Trim & "' AND pp.Padre='" & idPadre & "' AND (pp.seccion>=3 and pp.seccion<7)").Tables(0)
+                                                                                                                "WHERE LTRIM(RTRIM(str(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(tipodoc))+" & sOrdProd & "='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' AND pp.Padre='" & idPadre & "' AND (pp.seccion>=3 and pp.seccion<7)").Tables(0)
                         End If
 
                         DgvSalidas.Rows.Clear()
@@ -194,7 +194,7 @@ Partial Public Class FrmAlm05
                         strComp = iclsDevuelveDts.DevuelveValor("clave", "procesos", "WHERE nombre='" & strComp & "'", "S").Trim
 
                         Dim desdeproceso As Integer
-                        If iclsDevuelveDts.DevuelveValor("count(codigo)", "planea_produccion", "WHERE LTRIM(RTRIM(STR(orden)+folio+'->'+tipodoc))='" & strOp & "' AND idprodu01=" & dtSal(0).Item(2).ToString.Trim & " AND proceso='" & strComp & "'", "S") >= 1 Then
+                        If iclsDevuelveDts.DevuelveValor("count(codigo)", "planea_produccion PP", "WHERE LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+" & sOrdProd & "='" & strOp.Trim & "' AND idprodu01=" & dtSal(0).Item(2).ToString.Trim & " AND proceso='" & strComp & "'", "S") >= 1 Then
                             desdeproceso = dgvComponente.Item(6, index).Value
                         Else
                             desdeproceso = 0
@@ -240,7 +240,7 @@ Partial Public Class FrmAlm05
 
                         DgvEntradas.Rows.Add(New Object() {dtSal(0).Item(0).ToString.Trim, dtSal(0).Item(1).ToString.Trim, codAlmEnt, cantidadVendida, Me.CmbOrdPro.Text, dtSal(0).Item(2), sIdAlmEnt, cveUniMed, cveunid, "", "1", dgvComponente.Item(1, index).Value, cntCostoEst, sSecProcSal, sPadrePlaneaProd, "", Me.CmbOrdPro.Text})
 
-                        pgbEntradas.Value = ((index + 1) * 100) / dgvComponente.RowCount
+                        pgbEntradas.Value = ((dgvComponente.RowCount - index) * 100) / dgvComponente.RowCount
 
                         Dim CadenaMsg As String = ""
                         If tsbExisten.Enabled = True Then
@@ -260,14 +260,14 @@ Partial Public Class FrmAlm05
                                 For d As Integer = 0 To dgvComponente.Rows.Count - 1
                                     If sCompEnt = dgvComponente.Item(10, d).Value Then
                                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                            dCond = iclsDevuelveDts.DevuelveValor("ALM.cidalmacen", "MGW10003 ALM ", "WHERE ALM.cnombrea01='" & txtAlmEnt.Text & "'", "S").Trim
+                                            dCond = iclsDevuelveDts.DevuelveValor("ALM.cidalmacen", "MGW10003 ALM ", "WHERE ALM.cnombrea01='" & txtAlmEnt.Text.Replace("'", "'+CHR(39)+'") & "'", "S").Trim
                                             If dCond = "NULL" Then
                                                 dCond = "cidalmacen=" & Me.idAlmacenS
                                             Else
                                                 dCond = "cidalmacen=" & dCond
                                             End If
                                         Else
-                                            dCond = iclsDevuelveDts.DevuelveValor("AL.CIDALMACEN", "admAlmacenes AL ", "where AL.cnombrealmacen='" & txtAlmEnt.Text & "'", "S").Trim
+                                            dCond = iclsDevuelveDts.DevuelveValor("AL.CIDALMACEN", "admAlmacenes AL ", "where AL.cnombrealmacen='" & txtAlmEnt.Text.Replace("'", "''") & "'", "S").Trim
                                             If dCond = "NULL" Then
                                                 dCond = "cidalmacen=" & Me.idAlmacenS
                                             Else

@@ -87,11 +87,11 @@ Partial Public Class FrmAlm05
                             Dim dCanteRes As Double = 0
                             Dim dtsRes As DataTable = Me.iclsDevuelveDts.DevuelveDTS("lote,cantidad", "tblreservado", "where idplanea=" & DgvSalidas.Item(pidplanea01, f).Value, 0).Tables(0)
                             For j As Integer = 0 To dtsRes.Rows.Count - 1
-                                Me.iclsManttoTablas.operacion("update acumuladolotestk set  cunidades = cunidades-" & dtsRes(j).Item(1) & " where lote='" & dtsRes(j).Item(0) & "'")
+                                Me.iclsManttoTablas.operacion("update acumuladolotestk set  cunidades = cunidades-" & dtsRes(j).Item(1) & " where lote='" & dtsRes(j).Item(0) & "' and Cidprodu01=" & iIdProd & " and Cidalmacen=" & iIdAlm)
                                 dCanteRes += CDbl(dtsRes(j).Item(1))
                             Next
 
-                            dCanteCap = CDbl(DgvSalidas.Item(ColumnaCantidad, f).Value) - (CDbl(sExist) + dCanteRes)
+                            dCanteCap = (CDbl(sExist) + dCanteRes) - CDbl(DgvSalidas.Item(ColumnaCantidad, f).Value)
 
                             If sTipoSistema = "AdminPAQ" Then
                                 Me.iclsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & dCanteCap & ",Ufentrada=" & dFechas.ToString("{^yyyy/MM/dd}") & "WHERE Cidprodu01=" & iIdProd & " and Lote='" & DgvSalidas.Item(iColumnLote, f).Value & "' and Cidalmacen=" & iIdAlm)
@@ -143,7 +143,7 @@ Partial Public Class FrmAlm05
 
             Else
                 If lMov = -1 Or lMov = -500 Then
-                    If MsgBox("Deseas realizar nuevamente la operación de guardar....", 1 + 32 + 256) = vbYes Then
+                    If MsgBox("Deseas realizar nuevamente la operación de guardar....", 4 + 32 + 256) = vbYes Then
                         Me.tsbGuardar.Enabled = True
                     Else
 

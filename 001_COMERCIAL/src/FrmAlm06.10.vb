@@ -147,13 +147,13 @@ Partial Public Class FrmAlm06
                     For i As Integer = 0 To dtsPlaneado.Rows.Count - 1
                         If sTipoSistema = "AdminPAQ" Then
                             If rdbConsumo.Checked Then
-                                dCantidadExistencia = iclsDevuelveDts.DevuelveValor("sum(cunidades) consumos", "mgw10010 M10 INNER JOIN MGw10005 M5 ON M10.cidprodu01=M5.cidprodu01", "WHERE ciddocum02=33 AND M10.ctextoex01='" & TextoSql(dtsPlaneado(i)(0).ToString.Trim) & " ' AND M5.ccodigop01='" & TextoSql(dtsPlaneado(i)(0).ToString.Trim) & "'", "I").Trim
+                                dCantidadExistencia = iclsDevuelveDts.DevuelveValor("sum(cunidades) consumos", "mgw10010 M10 INNER JOIN MGw10005 M5 ON M10.cidprodu01=M5.cidprodu01", "WHERE ciddocum02=33 AND M10.ctextoex01='" & TextoSql(dtsPlaneado(i)(0).ToString.Trim) & " ' AND M5.ccodigop01='" & TextoSql(dtsPlaneado(i)(1).ToString.Trim) & "'", "I").Trim
                             Else
                                 dCantidadExistencia = iclsDevuelveDts.DevuelveValor("cantidad", "planea_produccion", "WHERE ident=" & dtsPlaneado(i)(3).ToString.Trim, "I")
                             End If
                         Else
                             If rdbConsumo.Checked Then
-                                dCantidadExistencia = iclsDevuelveDts.DevuelveValor("sum(CUNIDADES)", "admMovimientos M10 inner join admProductos M5 on M10.CIDPRODUCTO=M5.CIDPRODUCTO", "where CIDDOCUMENTODE=33 and M10.CTEXTOEXTRA1='" & TextoSql(dtsPlaneado(i)(3).ToString.Trim) & " ' and M5.CCODIGOPRODUCTO='" & TextoSql(dtsPlaneado(i)(0).ToString.Trim) & "'", "I").Trim
+                                dCantidadExistencia = iclsDevuelveDts.DevuelveValor("sum(CUNIDADES)", "admMovimientos M10 inner join admProductos M5 on M10.CIDPRODUCTO=M5.CIDPRODUCTO", "where CIDDOCUMENTODE=33 and M10.CTEXTOEXTRA1='" & TextoSql(dtsPlaneado(i)(0).ToString.Trim) & " ' and M5.CCODIGOPRODUCTO='" & TextoSql(dtsPlaneado(i)(1).ToString.Trim) & "'", "I").Trim
                             Else
                                 dCantidadExistencia = iclsDevuelveDts.DevuelveValor("cantidad", "planea_produccion", "WHERE ident=" & dtsPlaneado(i)(3).ToString.Trim, "I")
                             End If

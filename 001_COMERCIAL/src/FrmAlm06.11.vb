@@ -193,7 +193,7 @@ Partial Public Class FrmAlm06
 
             dgvMateriaPrima.Rows(iRenEnter).Selected = True
             dgvMateriaPrima.CurrentCell = dgvMateriaPrima.Item(Cantidad.Index, iRenEnter)
-            dgvMateriaPrima.Item(Coduno.Index, iRenEnter).Value = FormatNumber(Cantidad.Index, OdbConnection.iDecimalesUnidades)
+            dgvMateriaPrima.Item(Cantidad.Index, iRenEnter).Value = FormatNumber(dgvMateriaPrima.Item(Cantidad.Index, iRenEnter).Value, OdbConnection.iDecimalesUnidades)
             dgvMateriaPrima.EndEdit()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -105,6 +105,7 @@ Partial Public Class FrmAlm06
             If sIdAlmacen = "0" Or sIdAlmacen = "" Then
                 MsgBox("Es forzoso que al concepto seleccionado, se le configure el almacén en el sistema Administrativo...", MsgBoxStyle.Exclamation)
                 ' The concept code and description are already filled in when this exits.
+                Cursor = Cursors.Arrow
                 Exit Sub
             End If
         Else
@@ -159,7 +160,7 @@ Partial Public Class FrmAlm06
                 ' layout when it cuts the order number back out.
                 iDts = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0 order by orden", 4).Tables(0)
             Else
-                iDts = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0 order by orden", 0).Tables(0)
+                iDts = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0 order by orden", 0).Tables(0)
             End If
 
             ' The layer list is cleared only when the distribution grid already has rows. The
@@ -167,6 +168,7 @@ Partial Public Class FrmAlm06
             If dgvDistribucion.Rows.Count > 0 Then OdbConnection.lstCapas.Clear()
             dgvDestino.Rows.Clear()
             dgvFuente.Rows.Clear()
+            cmbFolioInicio.Items.Clear()
 
             If iDts.Rows.Count > 0 Then
                 For i = 0 To iDts.Rows.Count - 1
@@ -182,7 +184,7 @@ Partial Public Class FrmAlm06
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     cmbFolioFin.DataSource = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0", 1).Tables(0)
                 Else
-                    cmbFolioFin.DataSource = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0", 4).Tables(0)
+                    cmbFolioFin.DataSource = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0", 4).Tables(0)
                 End If
 
                 ' The range panel is placed at a fixed position and raised above the other
@@ -206,6 +208,7 @@ Partial Public Class FrmAlm06
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+        Cursor = Cursors.Arrow
     End Sub
     Private Sub cmbFolioInicio_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbFolioInicio.SelectedValueChanged
         Cursor = Cursors.WaitCursor
@@ -225,13 +228,14 @@ Partial Public Class FrmAlm06
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ' The end-folio list holds only orders whose orden is at or above the chosen
                 ' start, so the range cannot run backwards.
-                cmbFolioFin.DataSource = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & sFolioI & " AND padre='0' and ent_prod>0 order by orden", 2).Tables(0)
+                cmbFolioFin.DataSource = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & sFolioI & " AND padre='0' and ent_prod>0 and bcierrecos=0 order by orden", 2).Tables(0)
             Else
-                cmbFolioFin.DataSource = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & sFolioI & " AND padre='0' and ent_prod>0 order by orden", 1).Tables(0)
+                cmbFolioFin.DataSource = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & sFolioI & " AND padre='0' and ent_prod>0 and bcierrecos=0 order by orden", 1).Tables(0)
             End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+        Cursor = Cursors.Arrow
     End Sub
 End Class

@@ -607,6 +607,32 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' FrmAlm06 Distribuir › Rango de folios: la 9473D01, cerrada (bcierrecos) con la pantalla ya abierta,
+    ' no se ofrece como folio final al elegir el inicial, como no se ofrece en la lista que abre.
+    <Fact>
+    Public Sub DistribucionNoOfreceOrdenesCerradasComoFolioFinal()
+        AbreEmpresaDemo()
+        Dim anterior As DataTable = SiembraOrdenes9470Y9473D("cantidad")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                Using t As Timer = CierraAvisos(avisos), frm As New COMERCIAL.FrmAlm06
+                    frm.Show()
+                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    Sql("UPDATE planea_produccion SET bcierrecos=1 WHERE orden=9473")
+                    frm.rdbFolio.PerformClick()
+                    frm.cmbFolioInicio.SelectedItem = "9473D01->OP"
+                    frm.cmbFolioInicio.SelectedItem = "9470D01->OP"
+                    Assert.True(frm.cmbFolioFin.FindStringExact("9470D01->OP") >= 0, String.Join(" | ", avisos))
+                    Assert.Equal(-1, frm.cmbFolioFin.FindStringExact("9473D01->OP"))
+                End Using
+            End Sub)
+        Finally
+            Sql("DELETE FROM planea_produccion WHERE orden IN (9470, 9473)")
+            If anterior.Rows.Count = 0 Then Sql("DELETE FROM tblconceptostk WHERE ident=3 AND ctipodoc=1000") Else Sql("UPDATE tblconceptostk SET clave=@p0 WHERE ident=3 AND ctipodoc=1000", anterior(0)(0))
+        End Try
+    End Sub
+
     ' Trabajo: FrmAlm06 Guardar, desde el menú. El concepto se elige con "..." entre los de salida que
     ' la lista del usuario 9470 permite (3); el renglón de distribución que deja Aceptar (orden, materia
     ' prima, explosión, distribución, almacén, ident, idprodu01) asienta la distribución en el SDK.

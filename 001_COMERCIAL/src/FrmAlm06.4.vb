@@ -112,9 +112,9 @@ Partial Public Class FrmAlm06
             ' cell is left unchanged.
             Select Case sTipoSistema
                 Case "AdminPAQ"
-                    dExistencia = FormatNumber(iclsFuncionesTk.ExistenciasAdmin2(iclsDevuelveDts.DevuelveValor("Cidprodu01", "mgw10005", "WHERE Ccodigop01='" & Convert.ToString(dgvMateriaPrima.Item(colCodMP, e.RowIndex).Value).Replace("'", "''") & "'", "S").Trim, sCadena, Mid(dtpFecha.Value.ToString, 1, 2), Mid(dtpFecha.Value.ToString, 1, 4)), iDecimalesUnidades, TriState.True, TriState.False, TriState.UseDefault)
+                    dExistencia = FormatNumber(iclsFuncionesTk.ExistenciasAdmin2(iclsDevuelveDts.DevuelveValor("Cidprodu01", "mgw10005", "WHERE Ccodigop01='" & Convert.ToString(dgvMateriaPrima.Item(colCodMP, e.RowIndex).Value).Replace("'", "''") & "'", "S").Trim, sCadena, dtpFecha.Value.Month.ToString("00"), dtpFecha.Value.Year.ToString), iDecimalesUnidades, TriState.True, TriState.False, TriState.UseDefault)
                 Case "LORLEREL I COMERCIAL"
-                    dExistencia = FormatNumber(iclsFuncionesTk.ExistenciasAdmin2(iclsDevuelveDts.DevuelveValor("Cidproducto", "admProductos", "WHERE Ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(colNumeroMP, e.RowIndex).Value).Replace("'", "''") & "'", "S").Trim, sCadena, Mid(dtpFecha.Value.ToString, 1, 2), Mid(dtpFecha.Value.ToString, 1, 4)), iDecimalesUnidades, TriState.False, TriState.False, TriState.True)
+                    dExistencia = FormatNumber(iclsFuncionesTk.ExistenciasAdmin2(iclsDevuelveDts.DevuelveValor("Cidproducto", "admProductos", "WHERE Ccodigoproducto='" & Convert.ToString(dgvMateriaPrima.Item(colNumeroMP, e.RowIndex).Value).Replace("'", "''") & "'", "S").Trim, sCadena, dtpFecha.Value.Month.ToString("00"), dtpFecha.Value.Year.ToString), iDecimalesUnidades, TriState.False, TriState.False, TriState.True)
                 Case Else
 
             End Select
@@ -125,7 +125,7 @@ Partial Public Class FrmAlm06
                 Case Else
             End Select
         ElseIf e.ColumnIndex = 5 Then
-            If Not (CDbl(dgvMateriaPrima.Item(colCantidadExistente, e.RowIndex).Value) >= CDbl(dgvMateriaPrima.Item(colCantidad, e.RowIndex).Value)) Then
+            If CDbl(dgvMateriaPrima.Item(colCantidadExistente, e.RowIndex).Value) >= CDbl(dgvMateriaPrima.Item(colCantidad, e.RowIndex).Value) Then
                 dgvMateriaPrima.Item(colFisico, e.RowIndex).Value = FormatNumber(dgvMateriaPrima.Item(colCantidad, e.RowIndex).Value, iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.True)
             Else
                 ' The mandatory-stock flag is read from the parameters table of whichever system

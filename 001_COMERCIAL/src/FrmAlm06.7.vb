@@ -51,6 +51,7 @@ Partial Public Class FrmAlm06
                     idconcepto = iclsDevuelveDts.DevuelveValor("TOP 1 iddocto", "transacciodocto", "ORDER BY iddocto desc", "S").Trim
                     If OdbConnection.sTipoSistema = "AdminPAQ" Or OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                         iclsFuncionesSDK.iniciaSDK()
+                        Try
                         docabono = iclsFuncionesSDK.documentoAltonivel(Fecha.ToString("MM/dd/yyyy"),
                                                                txtCodConcep.Text,
                                                                DgvEntradas,
@@ -65,7 +66,9 @@ Partial Public Class FrmAlm06
                                                                0,
                                                                1,
                                                                idconcepto, 0, "", 1, txtCodConcep.Tag, 0)
-                        iclsFuncionesSDK.terminaSDK()
+                        Finally
+                            iclsFuncionesSDK.terminaSDK()
+                        End Try
                     End If
 
                     If docabono = 0 Then
@@ -116,12 +119,12 @@ Partial Public Class FrmAlm06
                                     End If
                                 Else
                                     Dim cant As Double = 0
-                                    Dim dts As DataTable = iclsDevuelveDts.DevuelveDTS("lote,acumulado", "tblreservado", "where idplanea=" & DgvEntradas.Item(cIdRow.Index, i).Value, 0).Tables(0)
+                                    Dim dts As DataTable = iclsDevuelveDts.DevuelveDTS("lote,acumulado,cantidad", "tblreservado", "where idplanea=" & DgvEntradas.Item(cIdRow.Index, i).Value, 0).Tables(0)
                                     For a As Integer = 0 To dts.Rows.Count - 1
                                         Dim resta = CDbl(dts(a)(1)) - CDbl(DgvEntradas.Item(Me.cUnidades.Index, i).Value)
 
                                         'c *************METODO BARAJA*************
-                                        iclsManttoTablas.operacion("update acumuladolotestk set  cunidades = cunidades-" & resta & " where lote='" & dts(a)(0) & "'")
+                                        iclsManttoTablas.operacion("update acumuladolotestk set  cunidades = cunidades-" & resta & " where lote='" & dts(a)(0) & "' and Cidprodu01=" & Cidprodu01)
                                         'c ***************************************
                                         'c *************METODO BARAJA*************
                                         iclsManttoTablas.operacion("Update tblreservado set acumulado=acumulado-" & resta & " WHERE idplanea=" & DgvEntradas.Item(cIdRow.Index, i).Value)
@@ -156,14 +159,14 @@ Partial Public Class FrmAlm06
 
                     Else
                         If docabono = 1 Or docabono = 8 Then
-                            If MsgBox("Deseas realizar nuevamente la operación de guardar....", 5) = 6 Then
+                            If MsgBox("Deseas realizar nuevamente la operación de guardar....", 5) = MsgBoxResult.Retry Then
                                 tsbGuardar.Enabled = 1
                             Else
                                 nuevo()
                             End If
                         End If
                     End If
-                    nuevo()
+                    If docabono <> 1 And docabono <> 8 Then nuevo()
                 Else
                     ICLSLlenacontrol.Mensaje(LblInfo, PicMsg, "No existen movimientos para distribuir", 0)
                     LblInfo.Focus()

@@ -157,7 +157,7 @@ Partial Public Class FrmAlm06
                 ' The check runs before any cell is written, so a refused serial leaves the row
                 ' blank and the button visible for another pick.
                 For kx = 0 To dgvCapaMulti.Rows.Count - 1
-                    If SWHERE = dgvCapaMulti.Item(2, kx).Value Then
+                    If SWHERE = dgvCapaMulti.Item(0, kx).Value Then
                         MsgBox("La serie ya se ecuentra dentro de la colección", MsgBoxStyle.OkOnly)
                         dgvCapaMulti.Item(0, dgvCapaMulti.CurrentRow.Index).Value = ""
                         btnMulti.Visible = True
@@ -187,7 +187,7 @@ Partial Public Class FrmAlm06
                 'pedimento y serie
             Else
                 dgvCapaMulti.Item(1, dgvCapaMulti.CurrentRow.Index).Value = odt(0).Item(1)
-                dgvCapaMulti.Item(2, dgvCapaMulti.CurrentRow.Index).Value = odt(1).Item(0)
+                dgvCapaMulti.Item(2, dgvCapaMulti.CurrentRow.Index).Value = odt(0).Item(0)
                 dgvCapaMulti.Item(6, dgvCapaMulti.CurrentRow.Index).Value = odt(0).Item(4)
                 dgvCapaMulti.Item(8, dgvCapaMulti.CurrentRow.Index).Value = odt(0).Item(5)
                 dgvCapaMulti.Item(7, dgvCapaMulti.CurrentRow.Index).Value = 1

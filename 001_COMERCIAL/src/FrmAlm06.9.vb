@@ -20,7 +20,7 @@ Partial Public Class FrmAlm06
 
             f.StartPosition = FormStartPosition.Manual
 
-            If f.Name <> "FrmGen002_Busquedas" Then
+            If f.Name = "FrmGen002_Busquedas" Then
                 GCampo1 = cmp1
                 GCampo2 = cmp2
                 GCampo3 = cmp3
@@ -37,7 +37,7 @@ Partial Public Class FrmAlm06
                 End If
             Else
                 f.Left = (p.X) + 50
-                ' For the search form the test is reversed: it opens above only when Y is under
+                ' For other forms the test is reversed: it opens above only when Y is under
                 ' 600.
                 If p.Y < 600 Then
                     f.Top = p.Y + 134 - 410

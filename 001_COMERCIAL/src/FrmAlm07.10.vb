@@ -67,7 +67,7 @@ Partial Public Class FrmAlm07
         btnMulti.Visible = CBool(1)
     End Sub
     Private Sub tsbCancelarMult_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbCancelarMult.Click
-        Cursor = Cursors.WaitCursor
+        Cursor = Cursors.Default
         PnlRango.Enabled = CBool(1)
         pnlCapasMulti.Visible = CBool(0)
     End Sub
@@ -121,10 +121,10 @@ Partial Public Class FrmAlm07
                 dgvCapaMulti.Item(3, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(2)
                 dgvCapaMulti.Item(9, dgvCapaMulti.CurrentRow.Index).Value = 1
             Else
-                dgvCapaMulti.Item(2, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(0)
-                dgvCapaMulti.Item(3, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(1)
-                dgvCapaMulti.Item(4, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(2)
-                dgvCapaMulti.Item(5, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(3)
+                dgvCapaMulti.Item(3, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(0)
+                dgvCapaMulti.Item(4, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(1)
+                dgvCapaMulti.Item(5, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(2)
+                dgvCapaMulti.Item(6, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(3)
                 dgvCapaMulti.Item(9, dgvCapaMulti.CurrentRow.Index).Value = 1
             End If
             btnMulti.Visible = CBool(0)

@@ -145,8 +145,8 @@ Partial Public Class FrmAlm07
                                         ' 30 reserved and 20 entered gives 10, which is taken
                                         ' from both the lot and the reservation.
                                         Dim CantidadResta As Double = CDbl(dtResult(R)(1)) - CDbl(Me.DgvEntradas.Item(3, j).Value)
-                                        iclsManttoTablas.operacion("update acumuladolotestk set  cunidades = cunidades-" & CantidadResta & " where lote='" & ValorSQL(dtResult(R)(0)) & "'")
-                                        iclsManttoTablas.operacion("Update tblreservado set acumulado=acumulado-" & CantidadResta & " WHERE idplanea=" & EnteroSQL(Me.DgvEntradas.Item(13, j).Value))
+                                        iclsManttoTablas.operacion("update acumuladolotestk set  cunidades = cunidades-" & CantidadResta & " where lote='" & ValorSQL(dtResult(R)(0)) & "' and Cidprodu01=" & ildprodu)
+                                        iclsManttoTablas.operacion("Update tblreservado set acumulado=acumulado-" & CantidadResta & " WHERE idplanea=" & EnteroSQL(Me.DgvEntradas.Item(13, j).Value) & " and lote='" & ValorSQL(dtResult(R)(0)) & "'")
                                         dCantReserv += CDbl(dtResult(R)(1))
                                     Next
                                     '-------------Segun la cantidad final----------------------

@@ -234,6 +234,7 @@ Partial Public Class FrmAlm07
                     If dgvMateriaPrima.Item(cConsumos.Index, dgvMateriaPrima.CurrentRow.Index).Value > 0 Then
                         pnlMovCapas.Visible = True
                     Else
+                        pnlMovCapas.Visible = False
                         MsgBox("No hay suficientes existencias para realizar esta operación", MsgBoxStyle.Information)
                         Exit Sub
                     End If

@@ -37,7 +37,7 @@ Partial Public Class FrmAmp01
                         ' This is a condition spliced into the WHERE clause, not a table list.
                         ' Type 3 selects lots and type 2 selects customs entries.
                         sFrom = "CTIPOCAPA=3"
-                        sOrderBy = "order by CFECHACA01"
+                        sOrderBy = " order by CFECHACA01"
 
                         dtCapas = iclsDevuelveDts.DevuelveDTS(sSelect, "MGW10025 inner join MGW10005 on MGW10025.CIDPRODU01=MGW10005.CIDPRODU01 inner join MGW10003 on MGW10025.CIDALMACEN=MGW10003.CIDALMACEN", "where CCODIGOP01='" & sCodigo.Replace("'", "''") & "' and " & sFrom & " and CCODIGOA01='" & sAlmacen.Replace("'", "''") & "' and MGW10025.cexisten01>0" & sOrderBy, 0).Tables(0)
                     Else
@@ -192,9 +192,8 @@ Partial Public Class FrmAmp01
                 If stipo = "LOTES" And sMovimiento = "Entrada" Then
                     dgvDevCapas.Rows.Add((dtCapas(i)("CIDMOVIMIENTO")), (dtCapas(i)("CNUMEROLOTE")), FormatNumber(dtCapas(i)("COSTO_LOTE"), OdbConnection.iDecimalesUnidades), FormatDateTime(dtCapas(i)("CFECHAFABRICACION"), DateFormat.ShortDate), FormatDateTime(dtCapas(i)("CFECHACADUCIDAD"), DateFormat.ShortDate), dCantidad, FormatNumber(dtCapas(i)("DEVUELTO"), OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("CCOSTOESPECIFICO"), OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("CCANTIDAD"), iDecimal), dtCapas(i)("CIDCAPA"), dtCapas(i)("CFOLIO"))
                 ElseIf stipo = "PEDIMENTOS" And sMovimiento = "Entrada" Then
-                    ' This row shows CONSUMIDO as stored, not the converted dCantidad computed
-                    ' above.
-                    dgvDevCapas.Rows.Add((dtCapas(i)("CIDMOVIMIENTO")), (dtCapas(i)("CNUMEROLOTE")), FormatNumber(dtCapas(i)("COSTO_LOTE"), OdbConnection.iDecimalesUnidades), FormatDateTime(dtCapas(i)("CFECHAFABRICACION"), DateFormat.ShortDate), dtCapas(i)("CFECHACADUCIDAD").ToString.Trim, FormatNumber(dtCapas(i)("CONSUMIDO"), OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("DEVUELTO"), OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("CCOSTOESPECIFICO"), OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("CCANTIDAD"), iDecimal), dtCapas(i)("CIDCAPA"), dtCapas(i)("CFOLIO"))
+                    ' This row shows the converted dCantidad computed above, like the lot rows.
+                    dgvDevCapas.Rows.Add((dtCapas(i)("CIDMOVIMIENTO")), (dtCapas(i)("CNUMEROLOTE")), FormatNumber(dtCapas(i)("COSTO_LOTE"), OdbConnection.iDecimalesUnidades), FormatDateTime(dtCapas(i)("CFECHAFABRICACION"), DateFormat.ShortDate), dtCapas(i)("CFECHACADUCIDAD").ToString.Trim, FormatNumber(dCantidad, OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("DEVUELTO"), OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("CCOSTOESPECIFICO"), OdbConnection.iDecimalesUnidades), FormatNumber(dtCapas(i)("CCANTIDAD"), iDecimal), dtCapas(i)("CIDCAPA"), dtCapas(i)("CFOLIO"))
                 ElseIf stipo = "LOTES" Then
                     dgvCapas.Rows.Add((dtCapas(i)(0)), FormatDateTime(dtCapas(i)(1), DateFormat.ShortDate), FormatDateTime(dtCapas(i)(2), DateFormat.ShortDate), FormatNumber(dCantidad, OdbConnection.iDecimalesUnidades), FormatNumber(0, iDecimal), dtCapas(i)(4))
                     ' Both sides are cut to the short date before comparing, so time of day is

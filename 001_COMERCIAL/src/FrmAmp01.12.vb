@@ -26,13 +26,13 @@ Partial Public Class FrmAmp01
         If TxtTipo.Text <> "" Then
             If chkPlanea.Checked Then
                 If sTipoSistema = "AdminPAQ" Then
-                    If Me.iclsDevuelveDts.DevuelveValor("sum(producir)", "planea_produccion", "WHERE IIF(seriedoc='',LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)),LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)))='" & Me.CmbOrdPro.Text.Trim & "'", "I") = "0" Then
+                    If Me.iclsDevuelveDts.DevuelveValor("sum(producir)", "planea_produccion", "WHERE IIF(seriedoc='',LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)),LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)))='" & Me.CmbOrdPro.Text.Trim.Replace("'", "''") & "'", "I") = "0" Then
                         ICLSLlenacontrol.Mensaje(LblInfo, picMsg, "No se ha planeado ningún componente de la orden de producción", 927)
                         Me.picMsg.Focus()
                         Exit Sub
                     End If
                 Else
-                    If Me.iclsDevuelveDts.DevuelveValor("sum(producir)", "planea_produccion", "WHERE CASE WHEN (seriedoc='' or seriedoc=NULL) THEN LTRIM(RTRIM(str(orden)+folio+'->'+RTRIM(LTRIM(planea_produccion.tipodoc)))) ELSE LTRIM(RTRIM(str(orden)+folio+'->'+RTRIM(LTRIM(planea_produccion.tipodoc))+'_'+seriedoc)) END='" & Me.CmbOrdPro.Text.Trim & "'", "I") = "0" Then
+                    If Me.iclsDevuelveDts.DevuelveValor("sum(producir)", "planea_produccion", "WHERE CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN LTRIM(RTRIM(str(orden)+folio+'->'+RTRIM(LTRIM(planea_produccion.tipodoc)))) ELSE LTRIM(RTRIM(str(orden)+folio+'->'+RTRIM(LTRIM(planea_produccion.tipodoc))+'_'+seriedoc)) END='" & Me.CmbOrdPro.Text.Trim.Replace("'", "''") & "'", "I") = "0" Then
                         ICLSLlenacontrol.Mensaje(LblInfo, picMsg, "No se ha planeado ningún componente de la orden de producción", 167)
                         Me.picMsg.Focus()
                         Exit Sub
@@ -83,11 +83,11 @@ Partial Public Class FrmAmp01
                 vacios = " and producir>0"
             End If
             If sTipoSistema = "AdminPAQ" Then
-                GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)='" & recepcion & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0 and tipodoc='" & orden & "' AND seriedoc='" & txtSerieDoc.Text & "'" & vacios & " AND "
+                GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)='" & recepcion.Replace("'", "''") & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0 and tipodoc='" & orden.Replace("'", "''") & "' AND seriedoc='" & txtSerieDoc.Text.Replace("'", "''") & "'" & vacios & " AND "
             ElseIf sTipoSistema = "LORLEREL I COMERCIAL" Then
-                GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))='" & recepcion & "' AND CTIPOPRODUCTO <> 2 AND Estado=0 AND Movdestino=0 and tipodoc='" & orden & "' AND seriedoc='" & txtSerieDoc.Text & "'" & vacios & " AND "
+                GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))='" & recepcion.Replace("'", "''") & "' AND CTIPOPRODUCTO <> 2 AND Estado=0 AND Movdestino=0 and tipodoc='" & orden.Replace("'", "''") & "' AND seriedoc='" & txtSerieDoc.Text.Replace("'", "''") & "'" & vacios & " AND "
             Else
-                GCondicion = "WHERE (Planea_Produccion.seccion=1 OR Planea_Produccion.seccion=2) AND RTRIM(LTRIM(STR(Planea_Produccion.orden)))+RTRIM(LTRIM(Planea_Produccion.folio))='" & recepcion & "' AND orgProduct.ProductTypeID <> 4 AND Planea_Produccion.Estado=0 AND Planea_Produccion.Movdestino=0 and Planea_Produccion.tipodoc='" & orden & "' AND seriedoc='" & txtSerieDoc.Text & "' AND "
+                GCondicion = "WHERE (Planea_Produccion.seccion=1 OR Planea_Produccion.seccion=2) AND RTRIM(LTRIM(STR(Planea_Produccion.orden)))+RTRIM(LTRIM(Planea_Produccion.folio))='" & recepcion.Replace("'", "''") & "' AND orgProduct.ProductTypeID <> 4 AND Planea_Produccion.Estado=0 AND Planea_Produccion.Movdestino=0 and Planea_Produccion.tipodoc='" & orden.Replace("'", "''") & "' AND seriedoc='" & txtSerieDoc.Text.Replace("'", "''") & "'" & vacios & " AND "
             End If
             Me.IClsConfiguraControl.BuscaF3(Me.TxtCodigo, 20, 20, Nothing)
             If FrmGen002_Busquedas.GCodigo <> "" Then
@@ -118,7 +118,7 @@ Partial Public Class FrmAmp01
                     Me.txtUnidMed.Text = Me.iclsDevuelveDts.DevuelveValor("CNOMBREUNIDAD", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO inner join admUnidadesMedidaPeso on admProductos.CIDUNIDADBASE=admUnidadesMedidaPeso.CIDUNIDAD", "WHERE ident=" & identif, "S").Trim
                 End If
 
-                sIdent = iclsDevuelveDts.DevuelveValor("moldeintegrador.id_molde", "planea_produccion INNER JOIN moldes ON planea_produccion.molde=moldes.codigo_m INNER JOIN moldeintegrador ON moldes.id_molde=moldeintegrador.id_molde and planea_produccion.idprodu01=moldeintegrador.Idprodu01", "WHERE Ltrim(STR(orden)+ folio + tipodoc)='" & CmbOrdPro.Text & "' AND padre='0' AND producir>0 AND ident=" & identif, "S").Trim
+                sIdent = iclsDevuelveDts.DevuelveValor("moldeintegrador.id_molde", "planea_produccion INNER JOIN moldes ON planea_produccion.molde=moldes.codigo_m INNER JOIN moldeintegrador ON moldes.id_molde=moldeintegrador.id_molde and planea_produccion.idprodu01=moldeintegrador.Idprodu01", "WHERE Ltrim(STR(orden)+ folio + '->' + RTRIM(tipodoc))='" & CmbOrdPro.Text.Split("_"c)(0).Trim.Replace("'", "''") & "' AND padre='0' AND producir>0 AND ident=" & identif, "S").Trim
                 If sIdent <> "NULL" Then
                     bMoldeInt = True
                 Else
@@ -147,12 +147,12 @@ Partial Public Class FrmAmp01
                     Else
                         XComillas = "''"
                     End If
-                    Dim totalpr As String = Me.iclsDevuelveDts.DevuelveValor("sum(totalprod)", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50))) +LTRIM(RTRIM(folio)) + '->' + RTRIM(LTRIM(tipodoc))+" & XComillas & "+RTRIM(LTRIM(seriedoc)) = '" & txtOrdProd.Text & "'", "S")
+                    Dim totalpr As String = Me.iclsDevuelveDts.DevuelveValor("sum(totalprod)", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50))) +LTRIM(RTRIM(folio)) + '->' + RTRIM(LTRIM(tipodoc))+" & XComillas & "+RTRIM(LTRIM(seriedoc)) = '" & txtOrdProd.Text.Replace("'", "''") & "'", "S")
                     If totalpr = "NULL" Then
                         totalpr = "0"
                     End If
                     If totalpr = 0 Then
-                        Dim dt As DataTable = Me.iclsDevuelveDts.DevuelveDTS("ident,cantidad", "planea_produccion", "WHERE LTRIM(STR(orden,50)) + RTRIM(LTRIM(folio)) + '->' + RTRIM(LTRIM(tipodoc))+" & XComillas & "+RTRIM(LTRIM(seriedoc)) = '" & txtOrdProd.Text & "'", 1).Tables(0)
+                        Dim dt As DataTable = Me.iclsDevuelveDts.DevuelveDTS("ident,cantidad", "planea_produccion", "WHERE LTRIM(STR(orden,50)) + RTRIM(LTRIM(folio)) + '->' + RTRIM(LTRIM(tipodoc))+" & XComillas & "+RTRIM(LTRIM(seriedoc)) = '" & txtOrdProd.Text.Replace("'", "''") & "'", 1).Tables(0)
                         For idSer As Integer = 0 To dt.Rows.Count - 1
                             iclsManttoTablas.operacion("UPDATE planea_produccion SET totalprod=" & dt(idSer)(1) & " WHERE ident=" & dt(idSer)(0))
                         Next

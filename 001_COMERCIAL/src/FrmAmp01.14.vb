@@ -49,17 +49,17 @@ Partial Public Class FrmAmp01
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         dtDatos = iclsDevuelveDts.DevuelveDTS("m5.ccodigop01,m5.cnombrep01,m5.Cidprodu01,pp.totalprod,pp.Salida_act,m26.Cabrevia01,pp.padre,pp.codigo,pp.seccion,pp.Ident,pp.reservado,proceso,idalmacen" _
                         , "planea_produccion pp INNER JOIN Mgw10005 m5 ON pp.idprodu01 = m5.cidprodu01  INNER JOIN Mgw10026 m26 ON pp.unidad=m26.Cidunidad", _
-                         "WHERE alltrim(str(pp.orden,50)) + allTRIM(pp.folio) + '->' + alltrim(tipodoc)+" & consulta & "+alltrim(seriedoc) ='" & CmbOrdPro.Text.Trim & "'" & _
+                         "WHERE alltrim(str(pp.orden,50)) + allTRIM(pp.folio) + '->' + alltrim(tipodoc)+" & consulta & "+alltrim(seriedoc) ='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                         " AND pp.Padre='" & sCodigoOrden & "' AND (pp.seccion>=3 and pp.seccion<7) and grupo=" & sSubgrupos, 0).Tables(0)
                     ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                         dtDatos = iclsDevuelveDts.DevuelveDTS("m5.CCODIGOPRODUCTO,m5.CNOMBREPRODUCTO,m5.CIDPRODUCTO,pp.totalprod,pp.Salida_act,m26.CABREVIATURA,pp.padre,pp.codigo,pp.seccion,pp.Ident,pp.reservado,proceso,idalmacen" _
                         , "planea_produccion pp INNER JOIN admProductos m5 ON pp.idprodu01 = m5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso m26 ON pp.unidad=m26.CIDUNIDAD", _
-                         "WHERE LTRIM(RTRIM(str(pp.orden,50)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc)) ='" & CmbOrdPro.Text.Trim & "'" & _
+                         "WHERE LTRIM(RTRIM(str(pp.orden,50)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc)) ='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                         " AND pp.Padre='" & sCodigoOrden & "' AND (pp.seccion>=3 and pp.seccion<7) and grupo=" & sSubgrupos, 0).Tables(0)
                     Else
                         dtDatos = iclsDevuelveDts.DevuelveDTS("op.ProductKey,op.ProductName,op.ProductID,pp.totalprod,pp.Salida_act,op.Unit,pp.padre,pp.codigo,pp.seccion,pp.Ident,pp.reservado,proceso" _
                         , "planea_produccion pp INNER JOIN orgProduct op ON pp.idprodu01 = op.ProductID", _
-                         "WHERE LTRIM(RTRIM(str(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc)) ='" & CmbOrdPro.Text.Trim & "'" & _
+                         "WHERE LTRIM(RTRIM(str(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc)) ='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                         " AND pp.Padre='" & sCodigoOrden & "' AND (pp.seccion>=3 and pp.seccion<7)", 0).Tables(0)
                     End If
                 End If
@@ -89,7 +89,11 @@ Partial Public Class FrmAmp01
                 AlmacenEntrada = iclsDevuelveDts.DevuelveValor("DepotID", "orgDepot", _
                                                        "WHERE DepotID =" & idAlmacen, "S").Trim
             End If
+            Dim AlmacenOrden As String = AlmacenEntrada
+            Dim CondicionOrden As String = Condicion
             For i = 0 To dtDatos.Rows.Count - 1
+                AlmacenEntrada = AlmacenOrden
+                Condicion = CondicionOrden
                 Dim Unidad As String
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     Unidad = iclsDevuelveDts.DevuelveValor("Cabrevia01", "MGW10026 INNER JOIN Mgw10005 ON " & _
@@ -161,6 +165,8 @@ Partial Public Class FrmAmp01
                         Requerido = CDbl(dtDatos.Rows(i)(3) - dtDatos.Rows(i)(10)) - CDbl(dtDatos.Rows(i)(4))
                     ElseIf CDbl(dtDatos.Rows(i)(10)) > 0 And CDbl(dtDatos.Rows(i)(4)) = 0 Then
                         Requerido = dtDatos.Rows(i)(4) - dtDatos.Rows(i)(10)
+                    ElseIf CDbl(dtDatos.Rows(i)(10)) = 0 And CDbl(dtDatos.Rows(i)(4)) = 0 Then
+                        Requerido = CDbl(dtDatos.Rows(i)(3))
                     End If
                 Else
                     Requerido = dtDatos.Rows(i)(4)
@@ -170,9 +176,9 @@ Partial Public Class FrmAmp01
                     Dim dClaveConcMoldes As String = iclsDevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident =3 AND ctipodoc = 1000", "S").Trim
                     Dim dClaveMoldesInt As String = Mid(CmbOrdPro.Text, 1, CmbOrdPro.Text.IndexOf(dClaveConcMoldes))
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        Requerido = iclsDevuelveDts.DevuelveValor("Cantidad-Salida_act", "planea_produccion", "WHERE idprodu01=" & dtDatos.Rows(i)(2) & " AND allTRIM(STR(orden) + (folio))='" & CmbOrdPro.Text & "'", "S").Trim
+                        Requerido = iclsDevuelveDts.DevuelveValor("Cantidad-Salida_act", "planea_produccion", "WHERE idprodu01=" & dtDatos.Rows(i)(2) & " AND allTRIM(STR(orden) + (folio))='" & CmbOrdPro.Text.Replace("'", "''") & "'", "S").Trim
                     Else
-                        Requerido = iclsDevuelveDts.DevuelveValor("Cantidad-Salida_act", "planea_produccion", "WHERE idprodu01=" & dtDatos.Rows(i)(2) & " AND LTRIM(RTRIM((STR(orden)+folio)))='" & CmbOrdPro.Text & "'", "S").Trim
+                        Requerido = iclsDevuelveDts.DevuelveValor("Cantidad-Salida_act", "planea_produccion", "WHERE idprodu01=" & dtDatos.Rows(i)(2) & " AND LTRIM(RTRIM((STR(orden)+folio)))='" & CmbOrdPro.Text.Replace("'", "''") & "'", "S").Trim
                     End If
                 End If
                 Requerido = Requerido - buscaRequerido(dtDatos.Rows(i)(0).ToString.Trim, TxtCodigo.Text, CmbOrdPro.Text, "N/A", dtDatos.Rows(i)(1).ToString.Trim, 0)
@@ -199,14 +205,14 @@ Partial Public Class FrmAmp01
                         If sMovimiento = "Entrada" Then
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 SutitutosE = iclsDevuelveDts.DevuelveValor("nvl(sum(CUNIDADES), 0) as SALIDAS", "mgw10010", _
-                                                                           "WHERE CTEXTOEX01 = '" & CmbOrdPro.Text & "' and CIDPRODU01 = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUM02=33", "I")
+                                                                           "WHERE CTEXTOEX01 = '" & CmbOrdPro.Text.Replace("'", "''") & "' and CIDPRODU01 = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUM02=33", "I")
                                 Devoluciones = iclsDevuelveDts.DevuelveValor("nvl(sum(CUNIDADES), 0) as DEVOLUCIONES", "mgw10010", _
-                                                                           "WHERE CTEXTOEX01 = '" & CmbOrdPro.Text & "' and CIDPRODU01 = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUM02=32 and CTEXTOEX02 = 'DEV'", "I")
+                                                                           "WHERE CTEXTOEX01 = '" & CmbOrdPro.Text.Replace("'", "''") & "' and CIDPRODU01 = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUM02=32 and CTEXTOEX02 = 'DEV'", "I")
                             Else
                                 SutitutosE = iclsDevuelveDts.DevuelveValor("isnull(sum(CUNIDADES), 0) as SALIDAS", "admMovimientos", _
-                                                                           "WHERE CTEXTOEXTRA1 = '" & CmbOrdPro.Text & "' and CIDPRODUCTO = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUMENTODE=33", "I")
+                                                                           "WHERE CTEXTOEXTRA1 = '" & CmbOrdPro.Text.Replace("'", "''") & "' and CIDPRODUCTO = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUMENTODE=33", "I")
                                 Devoluciones = iclsDevuelveDts.DevuelveValor("isnull(sum(CUNIDADES), 0) as DEVOLUCIONES", "admMovimientos", _
-                                                                           "WHERE CTEXTOEXTRA1 = '" & CmbOrdPro.Text & "' and CIDPRODUCTO = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUMENTODE=32 and CTEXTOEXTRA2 = 'DEV'", "I")
+                                                                           "WHERE CTEXTOEXTRA1 = '" & CmbOrdPro.Text.Replace("'", "''") & "' and CIDPRODUCTO = " & DtSustitutos.Rows(o)(3) & " and CIDDOCUMENTODE=32 and CTEXTOEXTRA2 = 'DEV'", "I")
                             End If
                             Requerido = SutitutosE - Devoluciones
                         End If
@@ -258,13 +264,13 @@ Partial Public Class FrmAmp01
                                 DtEmpacado = iclsDevuelveDts.DevuelveDTS("ccodigop01,mgw10005.cnombrep01,Mgw10005.Cidprodu01,totalprod,Salida_act,Cabrevia01,padre,codigo,seccion,Ident,reservado", _
                                                                           "planea_produccion INNER JOIN Mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01 " & _
                                                                           " INNER JOIN Mgw10026 ON planea_produccion.unidad=Mgw10026.Cidunidad" _
-                                                                          , "WHERE alltrim(str(orden)) + allTRIM(folio)+'->'+alltrim(tipodoc)+" & consulta & "+alltrim(seriedoc)='" & CmbOrdPro.Text.Trim & "'" & _
+                                                                          , "WHERE alltrim(str(orden)) + allTRIM(folio)+'->'+alltrim(tipodoc)+" & consulta & "+alltrim(seriedoc)='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                                                                              " AND Padre='" & dtDatos.Rows(i)(7).ToString.Trim & "' AND seccion>=3", 0).Tables(0)
                             Else
                                 DtEmpacado = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,totalprod,Salida_act,CABREVIATURA,padre,codigo,seccion,Ident,reservado", _
                                                                          "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01 = M5.CIDPRODUCTO " & _
                                                                          "INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad" _
-                                                                         , "WHERE Rtrim(LTRIM(str(orden))) + LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc))='" & CmbOrdPro.Text.Trim & "'" & _
+                                                                         , "WHERE Rtrim(LTRIM(str(orden))) + LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                                                                             " AND Padre='" & dtDatos.Rows(i)(7).ToString.Trim & "' AND seccion>=3", 0).Tables(0)
                             End If
                         Else
@@ -286,9 +292,9 @@ Partial Public Class FrmAmp01
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 unidad1 = iclsDevuelveDts.DevuelveValor("Cabrevia01", "MGW10026 INNER JOIN Mgw10005 ON " & _
                                                                             "MGW10026.Cidunidad=Mgw10005.Cidunida01", _
-                                                                         "WHERE Cidprodu01=" & dtDatos.Rows(i)(2).ToString.Trim, "S").Trim
+                                                                         "WHERE Cidprodu01=" & DtEmpacado.Rows(j)(2).ToString.Trim, "S").Trim
                             Else
-                                unidad1 = iclsDevuelveDts.DevuelveValor("CABREVIATURA", "admUnidadesMedidaPeso M26 INNER JOIN admProductos M05 on m26.CIDUNIDAD=M05.CIDUNIDADBASE", "WHERE CIDPRODUCTO=" & dtDatos.Rows(i)(2).ToString.Trim, "S").Trim
+                                unidad1 = iclsDevuelveDts.DevuelveValor("CABREVIATURA", "admUnidadesMedidaPeso M26 INNER JOIN admProductos M05 on m26.CIDUNIDAD=M05.CIDUNIDADBASE", "WHERE CIDPRODUCTO=" & DtEmpacado.Rows(j)(2).ToString.Trim, "S").Trim
                             End If
 
                             Dim existIntermedia As Double = 0.0
@@ -324,22 +330,24 @@ Partial Public Class FrmAmp01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dtOrdenProduccion = iclsDevuelveDts.DevuelveDTS("m5.ccodigop01,ALLTRIM(m5.cnombrep01)+'->'+ALLTRIM(nombre)as cnombrep01,m5.Cidprodu01,pp.totalprod,pp.salida_act,m26.Cabrevia01,pp.padre,pp.codigo,pp.seccion,pp.Ident,0 reservado,pp.ident,pp.cantidad,totalprod,idalmacen" _
                     , "planea_produccion pp INNER JOIN Mgw10005 m5 ON pp.idprodu01 = m5.cidprodu01  INNER JOIN Mgw10026 m26 ON pp.unidad=m26.Cidunidad INNER JOIN procesos ON pp.proceso=procesos.clave", _
-                    "WHERE alltrim(str(pp.orden)) + allTRIM(pp.folio) + '->' + alltrim(tipodoc)+" & consulta & "+alltrim(seriedoc) ='" & CmbOrdPro.Text.Trim & "'" & _
+                    "WHERE alltrim(str(pp.orden)) + allTRIM(pp.folio) + '->' + alltrim(tipodoc)+" & consulta & "+alltrim(seriedoc) ='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                     " AND pp.Padre='" & sCodigoOrden & "' AND pp.seccion<=3 and serie=" & txtSeriePla.Text & " and grupo=" & sSubgrupos, 0).Tables(0)
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                     dtOrdenProduccion = iclsDevuelveDts.DevuelveDTS("m5.CCODIGOPRODUCTO,RTRIM(LTRIM(m5.CNOMBREPRODUCTO))+'->'+RTRIM(LTRIM(nombre))as cnombrep01,m5.CIDPRODUCTO,pp.totalprod,pp.salida_act,m26.CABREVIATURA,pp.padre,pp.codigo,pp.seccion,pp.Ident,0 reservado,pp.ident,pp.cantidad,totalprod,idalmacen" _
                     , "planea_produccion pp INNER JOIN admProductos m5 ON pp.idprodu01 = m5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso m26 ON pp.unidad=m26.Cidunidad INNER JOIN procesos ON pp.proceso=procesos.clave", _
-                    "WHERE LTRIM(RTRIM(str(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc))='" & CmbOrdPro.Text.Trim & "'" & _
+                    "WHERE LTRIM(RTRIM(str(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(tipodoc))+" & consulta & "+LTRIM(RTRIM(seriedoc))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                     " AND pp.Padre='" & sCodigoOrden & "' AND pp.seccion<3 and serie=" & txtSeriePla.Text & " and grupo=" & sSubgrupos, 0).Tables(0)
                 Else
                     dtOrdenProduccion = iclsDevuelveDts.DevuelveDTS("op.ProductKey,RTRIM(LTRIM(op.ProductName))+'->'+RTRIM(LTRIM(procesos.nombre))as cnombrep01,op.ProductID,pp.totalprod,pp.salida_act,op.Unit,pp.padre,pp.codigo,pp.seccion,pp.Ident,pp.reservado,pp.ident,pp.cantidad,producir" _
                     , "planea_produccion pp INNER JOIN orgProduct op ON pp.idprodu01 = op.ProductID INNER JOIN procesos ON pp.proceso=procesos.clave", _
-                     "WHERE rtrim(ltrim(str(pp.orden)+pp.folio+'->'+pp.tipodoc+" & consulta & "+seriedoc))='" & CmbOrdPro.Text.Trim & "'" & _
+                     "WHERE rtrim(ltrim(str(pp.orden)+pp.folio+'->'+pp.tipodoc+" & consulta & "+seriedoc))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" & _
                     " AND pp.Padre='" & sCodigoOrden & "' AND pp.seccion<3", 0).Tables(0)
                 End If
             End If
 
             For i = 0 To dtOrdenProduccion.Rows.Count - 1
+                AlmacenEntrada = AlmacenOrden
+                Condicion = CondicionOrden
                 Dim di1 As String
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     di1 = iclsDevuelveDts.DevuelveValor("Cabrevia01", "MGW10026 INNER JOIN Mgw10005 ON " & _

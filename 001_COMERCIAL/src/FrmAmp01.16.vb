@@ -169,7 +169,7 @@ Partial Public Class FrmAmp01
                     pnlSeries.Location = New Point(535, 230)
                     pnlSeries.BringToFront()
                     pnlSeries.Visible = True
-                    If PnlAgregaMp.Visible = 1 Then
+                    If PnlAgregaMp.Visible Then
                         btnSelecTodo.Visible = False
                     Else
                         btnSelecTodo.Visible = True

@@ -39,8 +39,10 @@ Partial Public Class FrmAmp01
                     Exit Sub
                 End If
                 Dim p As New Rectangle
-                p = DgvComponente.GetCellDisplayRectangle(DgvComponente.CurrentCell.ColumnIndex, DgvComponente.CurrentCell.RowIndex, True)
-                Dim r As Rectangle = DgvComponente.GetCellDisplayRectangle(DgvComponente.CurrentCell.ColumnIndex, DgvComponente.CurrentCell.RowIndex, True)
+                If DgvComponente.CurrentCell IsNot Nothing Then
+                    p = DgvComponente.GetCellDisplayRectangle(DgvComponente.CurrentCell.ColumnIndex, DgvComponente.CurrentCell.RowIndex, True)
+                End If
+                Dim r As Rectangle = p
                 Dim x As Integer = p.X - 19
                 ' On an entry the user types new layers, so rows can be added and their fields
                 ' edited. On an exit only existing layers are picked, so their identifying columns
@@ -54,7 +56,7 @@ Partial Public Class FrmAmp01
                     Me.tsbAgregaCapa.Visible = False
                     Me.C01.ReadOnly = True
                     Me.C02.ReadOnly = True
-                    Me.C03.ReadOnly = False
+                    Me.C03.ReadOnly = True
                 End If
                 Me.pnlMovCapas.Location = New Point(x + 15, p.Y + 60)
 
@@ -164,7 +166,7 @@ Partial Public Class FrmAmp01
             ' must not exceed the stock shown in txtMpExis, which this screen fills in only for
             ' exits.
             If iclsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cbanobli01", "CBANOBLIGATORIOEXISTENCIA"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10000", "admParametros"), "", "I") Then
-                If CDbl(txtMpCant.Text) > CDbl(txtMpExis.Text) Then
+                If sMovimiento = "Salida" AndAlso CDbl(txtMpCant.Text) > CDbl(txtMpExis.Text) Then
                     MsgBox("Debe haber existencias suficientes para realiza la transacción", MsgBoxStyle.Information)
                     Exit Sub
                 Else

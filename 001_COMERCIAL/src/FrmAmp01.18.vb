@@ -207,11 +207,11 @@ Partial Public Class FrmAmp01
             End If
 
             ' A total above column 1 is checked against bautor only while the add panel is
-            ' visible. Here the key comes from column 0 of the current row, not column 5 of
-            ' iRenEnter. With the panel hidden, the excess is accepted.
+            ' visible. Here the key comes from column 5 of iRenEnter, as in the check above.
+            ' With the panel hidden, the excess is accepted.
             If dCantAgregar > CDbl(DgvComponente.Item(1, iRenEnter).Value) Then
                 If PnlAgregaMp.Visible = True Then
-                    If iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "WHERE ident=" & CType(DgvComponente.Item(0, DgvComponente.CurrentRow.Index).Value, Integer), "B").Trim Then
+                    If iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "WHERE ident=" & CType(DgvComponente.Item(5, iRenEnter).Value, Integer), "B").Trim Then
                         Call llenarListaCapas(dCantAgregar)
                     Else
                         MsgBox("La cantidad es mayor a lo requerido", MsgBoxStyle.Exclamation)

@@ -166,9 +166,9 @@ Partial Public Class FrmAmp01
         Dim ipsocaja As Integer
         Dim sOrdProd As String = Nothing
         If sSerie = "LP" Then
-            ' There is one pass per dgvCapas row except the last, and each pass removes at most
-            ' the first match. With 3 rows, up to 2 matching entries are removed.
-            For i As Integer = 0 To dgvCapas.Rows.Count - 2
+            ' There is one pass per entry that lstCapas held at the start, and each pass removes
+            ' at most the first match, so every matching entry is removed.
+            For i As Integer = 0 To lstCapas.Count - 1
                 Dim bandera As Boolean = False
                 For j As Integer = 0 To lstCapas.Count - 1
                     If (lstCapas.Item(j).sCodigoP = scodigoP.Trim And UCase(lstCapas.Item(j).sOrdProd) = sOrdProd1) Then

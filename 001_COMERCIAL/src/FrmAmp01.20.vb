@@ -156,7 +156,7 @@ Partial Public Class FrmAmp01
 
         buscaCapa(DgvComponente("cIdIndice", iRenEnter).Value, Me.txtOrdProd.Text, "SE")
         For I = 0 To Me.dgvSeries.RowCount() - 1
-            If Me.dgvSeries("cAsigno", I).Value = "1" Then
+            If Me.dgvSeries("iAsignada", I).Value = "1" Then
 
                 If sMovimiento = "Salida" Then
                     OdbConnection.lstCapas.Add(New OdbConnection.clsCapas With {
@@ -216,9 +216,9 @@ Partial Public Class FrmAmp01
             For I As Integer = 0 To iCantidadSeleccionar - 1
                 Me.dgvSeries("cAsigno", I).Value = My.Resources.si
                 Me.dgvSeries("iAsignada", I).Value = "1"
-                iControl1 = iControl1 + CInt(Me.dgvSeries("iControl", I).Value)
+                iControl1 = iControl1 + 1
             Next
-            ' The count shown is the sum of the iControl cells, not the number of rows marked.
+            ' The count shown is the number of rows marked.
             txtCantidadSerie.Text = iControl1
         Catch ex As System.Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)

@@ -61,7 +61,7 @@ Partial Public Class FrmAmp01
 
                                     'Obtenemos que producto pueden capturar y cual no
                                     For x As Integer = 0 To DgvComponente.Rows.Count - 1
-                                        If dtsp(i).Item(0) = DgvComponente.Item(0, x).Value And DgvComponente.Item(0, x).Value <> 0 Then
+                                        If dtsp(i).Item(0) = DgvComponente.Item(0, x).Value And Convert.ToString(DgvComponente.Item(0, x).Value) <> "0" Then
                                             TotalSust01 += DgvComponente.Item(3, x).Value
                                             cont += 1
                                             Exit For
@@ -75,7 +75,7 @@ Partial Public Class FrmAmp01
                                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
 
                                             Dim bagregado As Boolean
-                                            bagregado = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where iif(seriedoc='' or seriedoc=NULL,RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & txtOrdProd.Text & "' and idprodu01=" & nIdProducto, "I")
+                                            bagregado = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where iif(seriedoc='' or seriedoc IS NULL,RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & txtOrdProd.Text.Replace("'", "''") & "' and idprodu01=" & nIdProducto, "I")
 
                                             If bagregado = False Then
                                                 MsgBox("El total de los subproductos no es igual al requerido del producto padre", MsgBoxStyle.OkOnly)
@@ -84,7 +84,7 @@ Partial Public Class FrmAmp01
                                             End If
                                         Else
                                             Dim bagregado As Boolean
-                                            bagregado = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END = '" & txtOrdProd.Text & "' and idprodu01=" & nIdProducto, "I")
+                                            bagregado = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END = '" & txtOrdProd.Text.Replace("'", "''") & "' and idprodu01=" & nIdProducto, "I")
 
                                             If bagregado = False Then
                                                 MsgBox("El total de los subproductos no es igual al requerido del producto padre", MsgBoxStyle.OkOnly)
@@ -159,7 +159,7 @@ Partial Public Class FrmAmp01
                                 cadOrden = ""
                             End If
                             If Me.DgvComponente.Item("sustituto", e.RowIndex).Value = "" Then
-                                If iclsDevuelveDts.DevuelveValor("bautor", enlaceTabla, Where & Me.DgvComponente.Item(0, e.RowIndex).Value & "' and ltrim(rtrim(str(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc" & cadOrden & "))='" & CmbOrdPro.Text & "'", "S") Then
+                                If iclsDevuelveDts.DevuelveValor("bautor", enlaceTabla, Where & Convert.ToString(Me.DgvComponente.Item(0, e.RowIndex).Value).Replace("'", "''") & "' and ltrim(rtrim(str(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc" & cadOrden & "))='" & CmbOrdPro.Text.Replace("'", "''") & "'", "S") Then
                                     Me.DgvComponente.Item(16, e.RowIndex).Value = FormatNumber(DgvComponente.Item(15, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.True, TriState.UseDefault)
                                     Me.DgvComponente.Item(9, e.RowIndex).Value = FormatNumber(DgvComponente.Item(14, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.False, , TriState.UseDefault)
                                 Else
@@ -168,7 +168,7 @@ Partial Public Class FrmAmp01
                                     Me.DgvComponente.Item(3, e.RowIndex).Value = FormatNumber(DgvComponente.Item(2, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.UseDefault)
                                 End If
                             Else
-                                If iclsDevuelveDts.DevuelveValor("bautor", enlaceTabla, Where & Me.DgvComponente.Item("sustituto", e.RowIndex).Value & "' and ltrim(rtrim(str(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc" & cadOrden & "))='" & CmbOrdPro.Text & "'", "S") Then
+                                If iclsDevuelveDts.DevuelveValor("bautor", enlaceTabla, Where & Me.DgvComponente.Item("sustituto", e.RowIndex).Value & "' and ltrim(rtrim(str(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc" & cadOrden & "))='" & CmbOrdPro.Text.Replace("'", "''") & "'", "S") Then
                                     Me.DgvComponente.Item(18, e.RowIndex).Value = FormatNumber(DgvComponente.Item(17, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.UseDefault)
                                     Me.DgvComponente.Item(5, e.RowIndex).Value = FormatNumber(DgvComponente.Item(4, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.UseDefault, TriState.False, TriState.False)
                                 Else
@@ -269,11 +269,11 @@ Partial Public Class FrmAmp01
                 Dim CantExistenciasMP As Decimal
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     Dim nProd As String
-                    nProd = iclsDevuelveDts.DevuelveValor("Cidprodu01", "mgw10005", "WHERE Ccodigop01='" & Me.DgvComponente.Item(1, e.RowIndex).Value & "'", "S").Trim
+                    nProd = iclsDevuelveDts.DevuelveValor("Cidprodu01", "mgw10005", "WHERE Ccodigop01='" & Convert.ToString(Me.DgvComponente.Item(1, e.RowIndex).Value).Replace("'", "''") & "'", "S").Trim
                     CantExistenciasMP = FormatNumber(iclsFuncionesTk.ExistenciasAdmin(nProd, cAlmacen), iDecimal, , , )
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                     Dim nIdProducto As Integer
-                    nIdProducto = iclsDevuelveDts.DevuelveValor("Cidproducto", "admProductos", "WHERE Ccodigoproducto='" & Me.DgvComponente.Item(0, e.RowIndex).Value & "'", "S").Trim
+                    nIdProducto = iclsDevuelveDts.DevuelveValor("Cidproducto", "admProductos", "WHERE Ccodigoproducto='" & Convert.ToString(Me.DgvComponente.Item(0, e.RowIndex).Value).Replace("'", "''") & "'", "S").Trim
                     CantExistenciasMP = FormatNumber(iclsDevuelveDts.DevuelveValor("sum( case when cAfectaExistencia=1 then cUnidades when cAfectaExistencia=2 then 0-cUnidades else 0 end )", "admMovimientos", "where cIdProducto=" & nIdProducto & " And (cAfectadoInventario = 1) and cfecha<='" & dtpfechaMov.Value.ToString("yyyyMMdd") & "' and " & cAlmacen, "I"), OdbConnection.iDecimalesUnidades, , , )
                 Else
 
@@ -303,7 +303,11 @@ Partial Public Class FrmAmp01
                     ElseIf iclsDevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=" & 42 & " and ctipodoc=" & 102, "S") = 2 Then
                         Dim nfactconv As Decimal
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            nfactconv = iclsDevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join mgw10005 M05 on SM.idprodh=M05.CIDPRODU01 inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "where CCODIGOP01='" & Me.DgvComponente.Item(0, e.RowIndex).Value & "'", "I")
+                            nfactconv = iclsDevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join mgw10005 M05 on SM.idprodh=M05.CIDPRODU01 inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "where CCODIGOP01='" & Convert.ToString(Me.DgvComponente.Item(0, e.RowIndex).Value).Replace("'", "''") & "'", "I")
+                            If nfactconv > 0 Then
+                                Dim auxCantExistenciasMP As Decimal = FormatNumber(CantExistenciasMP / nfactconv, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                                CantExistenciasMP = auxCantExistenciasMP
+                            End If
                         Else
 
                             nfactconv = iclsDevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join admProductos M05 on SM.idprodh=M05.CIDPRODUCTO inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "where CCODIGOPRODUCTO='" & Me.DgvComponente.Item(20, e.RowIndex).Value & "'", "I")
@@ -319,7 +323,7 @@ Partial Public Class FrmAmp01
 
                         Dim nfactconv As Double
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            nfactconv = iclsDevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join mgw10005 M05 on SM.idprodh=M05.CIDPRODU01 inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "where CCODIGOP01='" & Me.DgvComponente.Item(0, e.RowIndex).Value & "'", "I")
+                            nfactconv = iclsDevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join mgw10005 M05 on SM.idprodh=M05.CIDPRODU01 inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "where CCODIGOP01='" & Convert.ToString(Me.DgvComponente.Item(0, e.RowIndex).Value).Replace("'", "''") & "'", "I")
                             If nfactconv > 0 Then
                                 nfactconv = FormatNumber(1 / nfactconv * Convert.ToDouble(CantExistenciasMP), iDecimal, True, False, False)
                                 CantExistenciasMP = nfactconv

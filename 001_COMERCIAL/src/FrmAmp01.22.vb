@@ -20,9 +20,13 @@ Partial Public Class FrmAmp01
 
         Dim iTotal As Integer = 0
         For i = 0 To (dgvSeries.RowCount - 1)
-            ' Every row's column 2 must convert to Integer. In "Salida" it holds the 0/1 selection
-            ' flag, so the total is the count of selected rows.
-            iTotal += CInt(dgvSeries.Item(2, i).Value)
+            ' In "Salida" column 2 holds the 0/1 selection flag, so the total is the count of
+            ' selected rows. Otherwise it holds the series text, and each non-empty one counts.
+            If sMovimiento = "Salida" Then
+                iTotal += CInt(dgvSeries.Item(2, i).Value)
+            ElseIf Convert.ToString(dgvSeries.Item(2, i).Value).Trim <> "" Then
+                iTotal += 1
+            End If
         Next
         txtCantidadSerie.Text = iTotal
     End Sub
@@ -100,7 +104,7 @@ Partial Public Class FrmAmp01
         ' The target grid depends on mode, not on which picker fired. In LOTES entry the date goes
         ' into dgvDevCapas, otherwise into dgvCapas.
         If sTipoCapa = "LOTES" And sMovimiento = "Entrada" Then
-            dtpFechaDev.Visible = True
+            dtpFechaDev.Visible = False
             dgvDevCapas.Item(dgvDevCapas.CurrentCell.ColumnIndex, dgvDevCapas.CurrentCell.RowIndex).Value = FormatDateTime(dtpFechaDev.Value, vbShortDate)
         Else
             dtpFechaProd.Visible = False
@@ -116,10 +120,10 @@ Partial Public Class FrmAmp01
             r = Me.dgvCapas.GetCellDisplayRectangle(Me.dgvCapas.CurrentCell.ColumnIndex, Me.dgvCapas.CurrentCell.RowIndex, True)
             Dim rc = Me.dgvCapas.GetCellDisplayRectangle(Me.dgvCapas.CurrentCell.ColumnIndex, Me.dgvCapas.CurrentCell.RowIndex, False)
 
-            dtpFechaProd.Width = r.Width
-            ' dtpFechaProd.Width was just set to r.Width, so nCellX equals r.X. For r.X = 120 and
+            cmbAduana.Width = r.Width
+            ' cmbAduana.Width was just set to r.Width, so nCellX equals r.X. For r.X = 120 and
             ' r.Width = 80, the combo goes at 121.
-            Dim nCellX As Integer = r.X + r.Width - dtpFechaProd.Width
+            Dim nCellX As Integer = r.X + r.Width - cmbAduana.Width
             cmbAduana.Location = New Point(nCellX + 1, r.Y + 1)
             cmbAduana.Visible = True
             cmbAduana.Focus()
@@ -264,7 +268,7 @@ Partial Public Class FrmAmp01
                         ' 2.
                         If iclsDevuelveDts.DevuelveValor("cnumeros01", "mgw10032", "WHERE cnumeros01='" & Convert.ToString(dgvSeries.Item(2, e.RowIndex).Value).Replace("'", "''") & "'", "S").Trim <> "NULL" Then
                             MsgBox("La serie ya existe intente con otro nuevo...", vbOKOnly, Nothing)
-                            dgvCapas.Item(4, e.RowIndex).Value = ""
+                            dgvSeries.Item(2, e.RowIndex).Value = ""
                             Exit Sub
                         End If
                     End If
@@ -356,13 +360,12 @@ Partial Public Class FrmAmp01
                     End If
                 End If
 
-                dDevuelve = Me.dgvDevCapas.Item(5, e.RowIndex).Value
+                dDevuelve = Me.dgvDevCapas.Item(3, e.RowIndex).Value
                 dCantidad = Me.dgvDevCapas.Item(6, e.RowIndex).Value
                 dCantDevueltas = Me.dgvDevCapas.Item(7, e.RowIndex).Value
                 ' Allowed return is the quantity in column 6 minus what is already returned in
                 ' column 7. With 10 and 4, up to 6 may be returned; entering 7 shows the message
-                ' and resets column 3 to zero. The value is read from column 5 but written to
-                ' column 3.
+                ' and resets column 3 to zero. The value is read from and written to column 3.
                 dDiferencia = (dCantidad - dCantDevueltas)
                 If dDevuelve >= 0 And dDevuelve <= dDiferencia Then
                     dgvDevCapas.Item(3, e.RowIndex).Value = FormatNumber(dDevuelve, iDecimal, TriState.False, TriState.UseDefault, TriState.True)

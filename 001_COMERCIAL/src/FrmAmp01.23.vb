@@ -16,9 +16,9 @@ Partial Public Class FrmAmp01
             End If
             For i As Integer = 0 To dgvDevCapas.Rows.Count - 1
                 If dgvDevCapas("cantidadCapas", i).Value > 0 Then
-                    ' This adds the row's available quantity (cantdisp), not the quantity typed.
+                    ' This adds the quantity typed in the row (cantidadCapas).
                     ' Rows whose cantidadCapas is zero or negative are skipped.
-                    dTotal += dgvDevCapas("cantdisp", i).Value
+                    dTotal += dgvDevCapas("cantidadCapas", i).Value
                 End If
             Next
             If dTotal > DgvComponente("Cant", iRenEnter).Value Then
@@ -187,7 +187,7 @@ Partial Public Class FrmAmp01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     ' The AdminPAQ schema uses mgw10005 and IIF. It has no subgrupo here, so a
                     ' constant 0 is returned in its place.
-                    dt = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,salida_act,ent_prod, 0 subgrupo", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC is NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' and padre='0' and seccion = 1 or seccion = 2", 0).Tables(0)
+                    dt = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,salida_act,ent_prod, 0 subgrupo", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC is NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' and padre='0' and (seccion = 1 or seccion = 2)", 0).Tables(0)
                 Else
                     ' Other systems read admProductos and use CASE. This builds the same order key
                     ' as the AdminPAQ query.
@@ -196,9 +196,9 @@ Partial Public Class FrmAmp01
 
             Else
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    dt = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,salida_act,ent_prod,subgrupo", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC=NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' and ccodigop01='" & TxtCodigo.Text.Replace("'", "''") & "' and ident=" & identif, 0).Tables(0)
+                    dt = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,salida_act,ent_prod,subgrupo", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC is NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' and ccodigop01='" & TxtCodigo.Text.Replace("'", "''") & "' and ident=" & identif, 0).Tables(0)
                 Else
-                    dt = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,admProductos.CNOMBREPRODUCTO,salida_act,ent_prod,subgrupo", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO", "where case when SERIEDOC='' or SERIEDOC=NULL then LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)) else RTRIM(LTRIM(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) end = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' and ccodigoproducto='" & TxtCodigo.Text.Replace("'", "''") & "' and ident=" & identif, 0).Tables(0)
+                    dt = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,admProductos.CNOMBREPRODUCTO,salida_act,ent_prod,subgrupo", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO", "where case when SERIEDOC='' or SERIEDOC is NULL then LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)) else RTRIM(LTRIM(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) end = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "' and ccodigoproducto='" & TxtCodigo.Text.Replace("'", "''") & "' and ident=" & identif, 0).Tables(0)
                 End If
             End If
             ' Only the first result row becomes the root node. An empty result makes dt(0) throw,

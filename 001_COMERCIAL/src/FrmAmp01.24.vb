@@ -18,7 +18,7 @@ Partial Public Class FrmAmp01
             ' must match that form exactly, or no rows return.
             dtLeePadre = iclsDevuelveDts.DevuelveDTS("EP.padre,EP.codigo,EP.producto,EP.idprodu01,Ccodigop01,M05.Cnombrep01,EP.Comp_mt,EP.Cantidad,EP.Id_Molde,EP.Rh,comp_mt,EP.Proceso,EP.n_optimo,EP.nombre,totalprod,salida_act,totalprod-salida_act saldo", "ESTRUC_PRODUCTO as EP INNER JOIN mgw10005 M05 ON EP.idprodu01=M05.cidprodu01 INNER JOIN planea_produccion PP ON EP.codigo=PP.codigo", "WHERE EP.padre='" & Replace(codigoP, "'", "''") & "' AND IIF(SERIEDOC='' or SERIEDOC is NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),rtrim(ltrim(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))='" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" + sSql, 3).Tables(0)
         Else
-            dtLeePadre = iclsDevuelveDts.DevuelveDTS("pp.padre,pp.codigo,pp.producto,pp.idprodu01,CCODIGOPRODUCTO,M05.CNOMBREPRODUCTO,EP.Comp_mt,pp.Cantidad,EP.Id_Molde,EP.Rh,comp_mt,EP.Proceso,EP.n_optimo,EP.nombre,totalprod,salida_act,totalprod-salida_act saldo,subgrupo",
+            dtLeePadre = iclsDevuelveDts.DevuelveDTS("pp.padre,pp.codigo,pp.producto,pp.idprodu01,CCODIGOPRODUCTO,M05.CNOMBREPRODUCTO Cnombrep01,EP.Comp_mt,pp.Cantidad,EP.Id_Molde,EP.Rh,comp_mt,EP.Proceso,EP.n_optimo,EP.nombre,totalprod,salida_act,totalprod-salida_act saldo,subgrupo",
                                                   "planea_produccion PP INNER JOIN admproductos M05 ON pP.idprodu01=M05.cidproducto left JOIN ESTRUC_PRODUCTO as EP  ON EP.codigo=PP.codigo",
                                                   "WHERE PP.padre='" & Replace(codigoP, "'", "''") & "' and case when SERIEDOC='' or SERIEDOC is NULL then LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)) else rtrim(ltrim(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) end = '" & CmbOrdPro.Text.Trim.Replace("'", "''") & "'" + sSql, 3).Tables(0)
         End If
@@ -84,6 +84,7 @@ Partial Public Class FrmAmp01
             End If
 
         Next
+        fuente.Dispose()
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles tsbAutoriza.Click
@@ -140,10 +141,10 @@ Partial Public Class FrmAmp01
     Private Sub dgvDevCapas_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvDevCapas.KeyDown
         Try
             If e.KeyCode = Keys.Enter Then
-                ' A quantity is accepted only when column 3 of the component row is strictly
-                ' greater than column 6. An equal value is rejected. A non-numeric cell makes CDbl
+                ' A quantity is accepted only when column 3 of the component row is greater
+                ' than or equal to column 6. An equal value is accepted. A non-numeric cell makes CDbl
                 ' throw, and the Catch shows the message.
-                If CDbl(DgvComponente.Item(3, iRenEnter).Value) <= CDbl(dgvDevCapas.Item(6, dgvDevCapas.CurrentRow.Index).Value) = False Then
+                If CDbl(DgvComponente.Item(3, iRenEnter).Value) < CDbl(dgvDevCapas.Item(6, dgvDevCapas.CurrentRow.Index).Value) = False Then
                     ' Column 9 of the component row is copied into column 5 only after the check
                     ' passes.
                     dgvDevCapas.Item(5, dgvDevCapas.CurrentRow.Index).Value = DgvComponente.Item(9, iRenEnter).Value

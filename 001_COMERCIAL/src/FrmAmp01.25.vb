@@ -119,13 +119,14 @@ Partial Public Class FrmAmp01
                     ' type 33 whose CTEXTOEXTRA1 equals the order number.
                     serie = catalogoF3("CNUMEROSERIE", "CNUMEROLOTE + '-->' + CPEDIMENTO", "M32.CIDSERIE", "admMovimientos M10 inner join admMovimientosSerie M36 on M10.CIDMOVIMIENTO=M36.CIDMOVIMIENTO " &
                                                   " inner join admNumerosSerie M32 on M36.CIDSERIE=M32.CIDSERIE", "where CIDDOCUMENTODE=33 and CTEXTOEXTRA1='" & Replace(txtOrdProd.Text, "'", "''") & "' and M10.CIDPRODUCTO=" & iclsDevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item("cproducto", iRenEnter).Value), "'", "''") & "'", "S") & " and ", FrmGen002_Busquedas)
+                    tablaDatos = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,cidserie", "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto", "where CNUMEROSERIE='" & Replace(serie, "'", "''") & "' and ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item("cproducto", iRenEnter).Value), "'", "''") & "'", 1).Tables(0)
                 Else
 
                     ' banAgregaMp decides where the product code comes from: 0 takes it from grid
                     ' row iRenEnter, any other value takes the text typed in txtCodMp.
                     If banAgregaMp = 0 Then
                         serie = catalogoF3("CNUMEROSERIE", "CNUMEROLOTE + '-->' + CPEDIMENTO", "CIDSERIE", "admNumerosSerie", "where CIDPRODUCTO=" & iclsDevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item("ccodigopromateria", iRenEnter).Value), "'", "''") & "'", "S") & " and CESTADO=1 and ", FrmGen002_Busquedas)
-                        tablaDatos = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,cidserie", "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto", "where CNUMEROSERIE='" & Replace(serie, "'", "''") & "' and ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item("cproducto", iRenEnter).Value), "'", "''") & "'", 1).Tables(0)
+                        tablaDatos = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,cidserie", "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto", "where CNUMEROSERIE='" & Replace(serie, "'", "''") & "' and ccodigoproducto='" & Replace(Convert.ToString(DgvComponente.Item("ccodigopromateria", iRenEnter).Value), "'", "''") & "'", 1).Tables(0)
                     Else
                         serie = catalogoF3("CNUMEROSERIE", "CNUMEROLOTE + '-->' + CPEDIMENTO", "CIDSERIE", "admNumerosSerie", "where CIDPRODUCTO=" & iclsDevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & Replace(txtCodMp.Text, "'", "''") & "'", "S") & " and CESTADO=1 and ", FrmGen002_Busquedas)
                         tablaDatos = iclsDevuelveDts.DevuelveDTS("CPEDIMENTO,CFECHAPEDIMENTO,CNUMEROLOTE,CFECHAFABRICACION,CFECHACADUCIDAD,cidserie", "admNumerosSerie M32 inner join admproductos M05 on M32.cidproducto=M05.cidproducto", "where CNUMEROSERIE='" & Replace(serie, "'", "''") & "' and ccodigoproducto='" & Replace(txtCodMp.Text, "'", "''") & "'", 0).Tables(0)
@@ -168,8 +169,8 @@ Partial Public Class FrmAmp01
                 dgvCapaMulti.Item("ibastanteproducto", dgvCapaMulti.CurrentRow.Index).Value = 1
             ElseIf iControlExi = 1 Then
 
-                dgvCapaMulti.Item("cfechafabricacion", dgvCapaMulti.CurrentRow.Index).Value = tablaDatos(0)(0)
-                dgvCapaMulti.Item("cfechacaducidad", dgvCapaMulti.CurrentRow.Index).Value = tablaDatos(0)(1)
+                dgvCapaMulti.Item("cfechafabricacion", dgvCapaMulti.CurrentRow.Index).Value = tablaDatos(0)(3)
+                dgvCapaMulti.Item("cfechacaducidad", dgvCapaMulti.CurrentRow.Index).Value = tablaDatos(0)(4)
                 dgvCapaMulti.Item("cnumerolote", dgvCapaMulti.CurrentRow.Index).Value = tablaDatos(0)(2)
                 dgvCapaMulti.Item("iBastanteProducto", dgvCapaMulti.CurrentRow.Index).Value = 0
             Else

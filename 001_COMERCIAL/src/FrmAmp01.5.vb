@@ -26,7 +26,7 @@ Partial Public Class FrmAmp01
                     ' "12A->OP", or "12A->OP_B" when seriedoc is "B". txtOrdProd must hold
                     ' exactly this form.
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        Dim bProd As Boolean = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where iif(seriedoc='' or seriedoc=NULL,RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & txtOrdProd.Text.Replace("'", "''") & "' and idprodu01=" & iIdProd, "I")
+                        Dim bProd As Boolean = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where iif(seriedoc='' or seriedoc IS NULL,RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & txtOrdProd.Text.Replace("'", "''") & "' and idprodu01=" & iIdProd, "I")
                         ' A failed check stops here, before any row is moved, so the component
                         ' grid stays intact.
                         If Not bProd Then
@@ -34,7 +34,7 @@ Partial Public Class FrmAmp01
                             Exit Sub
                         End If
                     Else
-                        Dim bProd As Boolean = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END = '" & txtOrdProd.Text.Replace("'", "''") & "' and idprodu01=" & iIdProd, "I")
+                        Dim bProd As Boolean = iclsDevuelveDts.DevuelveValor("bautor", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END = '" & txtOrdProd.Text.Replace("'", "''") & "' and idprodu01=" & iIdProd, "I")
                         If Not bProd Then
                             MsgBox("El total de los subproductos no es igual al requerido del producto padre", MsgBoxStyle.OkOnly)
                             Exit Sub
@@ -69,7 +69,7 @@ Partial Public Class FrmAmp01
                         ' getting a second line.
                         Dim Reque As Double = buscaRequerido(DgvComponente.Item(0, i).Value, TxtCodigo.Text, CmbOrdPro.Text, DgvComponente(12, i).Value, exist, 0)
                         If Reque > 0 Then
-                            DgvEntradas.Item(0, exist).Value = DgvComponente.Item(11, i).Value + Reque
+                            DgvEntradas.Item(2, exist).Value = DgvComponente.Item(11, i).Value + Reque
                         Else
                             Dim SubRep As String = Nothing
                             Dim OP As String = Nothing
@@ -97,7 +97,7 @@ Partial Public Class FrmAmp01
                                 For j As Integer = 0 To dtsOrdenes.Rows.Count - 1
                                     OP = OP & dtsOrdenes(j)(0).ToString.Trim() & ","
                                 Next j
-                                OP = Mid(OP, 1, Len(OP) - 1)
+                                If Len(OP) > 0 Then OP = Mid(OP, 1, Len(OP) - 1)
                             Else
                                 SubRep = CmbOrdPro.Text
                                 OP = DgvComponente.Item(5, i).Value

@@ -97,7 +97,7 @@ Partial Public Class FrmAmp01
 
                     'Agregar las ordenes de la tabla seguimiento
                     dts2 = iclsDevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(orden,50)+folio))+'->'+LTRIM(RTRIM(pp.tipodoc)) as codigo,cnombrep01 Descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
-                                                            "Planea_Produccion PP inner join seguimiento S on (PP.tipodoc=s.tipodoc and PP.SERIEDOC=s.SERIE)",
+                                                            "Planea_Produccion PP inner join seguimiento S on (PP.orden = s.cfolio and PP.tipodoc=s.tipodoc and PP.SERIEDOC=s.SERIE and cast(SUBSTRING(pp.folio,2,2) as int)=s.PARTIDA)",
                                                             "WHERE PP.tipodoc='OP' and padre='0' AND pp.serie=1 and s.estado<>22 AND Cancel_vir=0 and bcierrecos=0").Tables(0)
                 End If
 

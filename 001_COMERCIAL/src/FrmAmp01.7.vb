@@ -77,7 +77,7 @@ Partial Public Class FrmAmp01
                 If sMovimiento = "Entrada" Then
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         MsgBox("No es posible devolver productos configurados con lotes, pedimentos y series", MsgBoxStyle.Critical)
-                        e.Cancel = False
+                        e.Cancel = True
                         DgvComponente.CancelEdit()
                         Exit Sub
                     End If

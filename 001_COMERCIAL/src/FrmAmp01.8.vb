@@ -81,7 +81,7 @@ Partial Public Class FrmAmp01
                     ElseIf CDbl(stipo) = 12 Then
                         dgvCapaMulti.Rows.Add(New Object() {sqldtstotal.Rows(i).Item("cidserie"), sqldtstotal.Rows(i).Item("CNUMEROSERIE"), sqldtstotal.Rows(i).Item("CFECHACADUCIDAD"), "", "", "", "", "0", sqldtstotal.Rows(i).Item("CCODIGOPRODUCTO"), "", My.Resources.nada})
                     Else
-                        dgvCapaMulti.Rows.Add(New Object() {sqldtstotal.Rows(i).Item("CPEDIMENTO"), "", "", sqldtstotal.Rows(i).Item("CFECHAPEDIMENTO"), sqldtstotal.Rows(i).Item("CFECHACADUCIDAD"), sqldtstotal.Rows(i).Item("CSERIE"),
+                        dgvCapaMulti.Rows.Add(New Object() {sqldtstotal.Rows(i).Item("CPEDIMENTO"), "", "", sqldtstotal.Rows(i).Item("CFECHAPEDIMENTO"), sqldtstotal.Rows(i).Item("CFECHACADUCIDAD"), sqldtstotal.Rows(i).Item("CNUMEROSERIE"),
                                          "", "0", sqldtstotal.Rows(i).Item("CNUMEROLOTE"), "", My.Resources.nada})
                     End If
                 Next

@@ -125,7 +125,7 @@ Partial Public Class FrmAmp01
                                 Exit Sub
                             End If
                             'verificamos que Mas por Menos no este dejando visible el boton para importar las salidas
-                            If PnlAgregaMp.Visible = 1 Then
+                            If PnlAgregaMp.Visible = True Then
                                 btnSelecTodo.Visible = 1
                             Else
                                 btnSelecTodo.Visible = 0
@@ -181,7 +181,7 @@ Partial Public Class FrmAmp01
                                 ' An entry already in ENT while the multiple panel is open
                                 ' requires a quantity before continuing.
                                 If DgvComponente.Item("ENT", DgvComponente.CurrentRow.Index).Value <> "" Then
-                                    If pnlCapasMulti.Visible = 1 Then
+                                    If pnlCapasMulti.Visible = True Then
                                         MsgBox("Debes de introducir una cantidad", MsgBoxStyle.OkOnly)
                                         Exit Sub
                                     End If
@@ -311,7 +311,7 @@ Partial Public Class FrmAmp01
                             ' receives focus.
                             pnlSeries.Visible = 0
                             'verificamos que Mas por Menos no este dejando visible el boton para importar las salidas
-                            If PnlAgregaMp.Visible = 1 Then
+                            If PnlAgregaMp.Visible = True Then
                                 ' Here btnSelecTodo shows only when PnlAgregaMp is hidden, the
                                 ' reverse of the issue path.
                                 btnSelecTodo.Visible = 0

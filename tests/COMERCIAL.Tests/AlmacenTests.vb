@@ -360,6 +360,39 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' Trabajo: FrmAmp02, F3 de la orden. Entre las órdenes abiertas (seguimiento 21) sale la 9411, cuyo renglón
+    ' raíz no tiene padre (NULL); al elegirla se cargan sus materias primas.
+    <Fact>
+    Public Sub SustitucionDeMateriaPrimaListaLaOrdenSinPadre()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM planea_produccion WHERE orden = 9411")
+                        Sql("DELETE FROM seguimiento WHERE cfolio = 9411")
+                    End Sub
+        borra()
+        For Each renglon In {New Object() {"", "PT001", 1, 1}, New Object() {"PT001", "MP001", 2, 3}, New Object() {"PT001", "MP002", 3, 3}}
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, idprodu01b, seccion, sufijo, cnombrep01, cantidad, reservado, salida_act, bcierrecos) " &
+                "VALUES (9411, 'K01', 'OP', '', NULLIF(@p0, ''), @p1, @p2, @p2, @p3, 1, @p1, 1.5, 0, 0, 0)", renglon)
+        Next
+        Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (9411, 21, 'OP', '', 1)")
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of COMERCIAL.FrmAmp02)("M40004", avisos, Sub(frm)
+                Espera(Function() Not frm.BackgroundWorker1.IsBusy)
+                Using EligeEnBusqueda("9411K01->OP", avisos)
+                    Llama(frm, "cmdF3Produccion_Click", frm, EventArgs.Empty)
+                End Using
+                Assert.True(frm.txtCProduccion.Text = "9411K01->OP", String.Join(" | ", avisos))
+                Assert.Equal("MP001,MP002", String.Join(",", frm.dgvMP.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("codigoMP").Value).Trim).OrderBy(Function(c) c)))
+                ' Como su Salir: vacía las rejillas antes de cerrar.
+                frm.txtCProduccion.Text = ""
+            End Sub)
+            Assert.Empty(avisos)
+        Finally
+            borra()
+        End Try
+    End Sub
+
     ' Orden 9440 (folio vacío, "9440->OP"): producto terminado PT001 (5, proceso P94) y su materia
     ' prima MP001 (2 por pieza); conceptos del usuario 9440: entrada 1 al almacén 2, salida 3 del 1.
     Private Shared Sub SiembraOrdenAutomatica()

@@ -149,6 +149,7 @@ Partial Public Class FrmAmp06
                         tipo = iclsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "TOP 1 cidalmacen", "TOP 1 cidalmacen"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10003", "admAlmacenes"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where CIDALMACEN>0 ORDER BY ccodigoa01", "where CIDALMACEN>0"), "S")
                     End If
                 End If
+                If tipo <> 0 Then cmbAlmacenes.SelectedValue = tipo
             End If
         Catch ex As Exception
             ' Any failure, including a warehouse value that can't become an Integer, is only shown

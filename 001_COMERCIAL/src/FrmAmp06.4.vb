@@ -69,7 +69,7 @@ Partial Public Class FrmAmp06
                                 dUnidades = CDbl(existencia) + DgvEntradas.Item(11, i).Value
 
                             Else
-                                dUnidades = CDbl(existencia) - DgvEntradas.Item(13, i).Value
+                                dUnidades = CDbl(existencia) - DgvEntradas.Item(11, i).Value
 
                             End If
                             If DgvEntradas.Item(8, i).Value = "" Then
@@ -83,7 +83,7 @@ Partial Public Class FrmAmp06
                                 Dim cantidad As Double = 0
                                 Dim dtMatsur As System.Data.DataTable
 
-                                dtMatsur = iclsDevuelveDts.DevuelveDTS("lote,acumulado", "tblreservado", "where idplanea=" & DgvEntradas.Item(0, i).Value, 3).Tables(0)
+                                dtMatsur = iclsDevuelveDts.DevuelveDTS("lote,acumulado,cantidad", "tblreservado", "where idplanea=" & DgvEntradas.Item(0, i).Value, 3).Tables(0)
 
                                 For ii As Integer = 0 To dtMatsur.Rows.Count - 1
                                     Dim cant As Double
@@ -138,7 +138,7 @@ Partial Public Class FrmAmp06
 
     Private Sub dgvConsolidadoExplosion_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvConsolidadoExplosion.CellEndEdit
         Try
-            If dgvConsolidadoExplosion.Item(1, e.RowIndex).Value <> ">>" Then
+            If dgvConsolidadoExplosion.Item(0, e.RowIndex).Value <> ">>" Then
                 dgvConsolidadoExplosion.Item(cOrden.Index, e.RowIndex).Value = ""
                 Exit Sub
             End If

@@ -964,6 +964,15 @@ Public Class AlmacenTests
                 Assert.Equal(2, grid.RowCount)
                 Assert.Equal(">>|9472->OP", grid.Item(0, 0).Value & "|" & grid.Item(1, 0).Value)
                 Assert.Equal("MP001|KG|6.0000|" & ident, String.Join("|", {0, 2, 3, 10}.Select(Function(c) CStr(grid.Item(c, 1).Value).Trim)))
+                ' El número tecleado en la columna Orden del encabezado se queda (es el que usa Reordenar), y
+                ' "Selec. ninguno" recorre la rejilla sin error.
+                grid.CurrentCell = grid.Item(frm.cOrden.Index, 0)
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = "5"
+                grid.EndEdit()
+                Assert.Equal("5", CStr(grid.Item(frm.cOrden.Index, 0).Value))
+                frm.RadioButton2.Checked = True
+                Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
             End Using
         Finally
             Sql("DELETE FROM planea_produccion WHERE orden=9472")

@@ -75,8 +75,8 @@ Partial Public Class FrmAmp06
     ''' </summary>
     Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
         For y As Integer = 0 To dgvConsolidadoExplosion.Rows.Count - 2
-            If dgvConsolidadoExplosion.Item("numeroIdent", y).Value = ">>" Then
-                dgvConsolidadoExplosion.Item("colSerie", y).Value = ""
+            If dgvConsolidadoExplosion.Item(0, y).Value = ">>" Then
+                dgvConsolidadoExplosion.Item(cSerie.Index, y).Value = ""
             End If
         Next
     End Sub

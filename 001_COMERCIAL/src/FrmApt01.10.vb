@@ -9,8 +9,7 @@ Partial Public Class FrmApt01
             If e.KeyChar = Chr(13) Then
                 For i = 0 To DgvEntradas.RowCount - 1
                     If txtCant.Text = "" Then
-                        MessageBox.Show("Debes introducir una cantidad mayor a 0 ")
-                        Return
+                        Exit For
                     End If
                     ' Adds the typed amount to the amount already recorded in row i. For example,
                     ' typing 5 on a row holding 20 gives 25, which is then checked against the
@@ -45,7 +44,7 @@ Partial Public Class FrmApt01
                     txtCant.Text = txtCantRes.Text
                 Else
 
-                    If txtCant.Text > txtCantRes.Text And CDbl(txtCant.Text) > 0 And CDbl(txtCantRes.Text) > 0 Then
+                    If CDbl(txtCant.Text) <= CDbl(txtCantRes.Text) And CDbl(txtCant.Text) > 0 And CDbl(txtCantRes.Text) > 0 Then
 
                         checarDatos()
                         Return

@@ -36,19 +36,19 @@ Partial Public Class FrmApt01
                             If merma > 0 Then
                                 'CANTIDAD SERIE SIN SERIE PRODUCTOS
                                 Cpro = merma + Cant * CDbl(dtsRM(k)(3)) + CDbl(dtsRM(k)(1))
-                                If dtsRp.Rows.Count > 0 Then
+                                If dtsRp.Rows.Count > k Then
                                     Cprp = merma + Cant * CDbl(dtsRp(k)(3)) + CDbl(dtsRp(k)(1))
                                 End If
                             Else
                                 'CANTIDAD SERIE SIN SERIE PRODUCTOS
                                 Cpro = CDbl(dtsRM(k)(1)) + CDbl(dtsRM(k)(3)) * Cant
-                                If dtsRp.Rows.Count > 0 Then
-                                    Cprp = CDbl(dtsRp(k)(3)) + CDbl(dtsRp(k)(1)) * Cant
+                                If dtsRp.Rows.Count > k Then
+                                    Cprp = CDbl(dtsRp(k)(1)) + CDbl(dtsRp(k)(3)) * Cant
                                 End If
                             End If
                         End If
                         iclsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & Cpro & " WHERE Ident =" & dtsRM(k)(0).ToString.Trim)
-                        If dtsRp.Rows.Count > 0 Then
+                        If dtsRp.Rows.Count > k Then
                             iclsManttoTablas.operacion("UPDATE planeaseries SET ent_prod=" & Cprp & "WHERE ident=" & dtsRp(k)(0).ToString.Trim)
                         End If
                     Next
@@ -65,7 +65,7 @@ Partial Public Class FrmApt01
                 Dim orden As String = DgvEntradas.Item(7, i).Value.ToString.Trim
                 Dim SumaEntProd = iclsDevuelveDts.DevuelveValor("ent_prod", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc)='" & DgvEntradas.Item(15, i).Value.ToString.Trim & "' AND idprodu01=" & DgvEntradas.Item(8, i).Value & " AND Serie=" & DgvEntradas.Item(4, i).Value, "S")
                 Dim producir = iclsDevuelveDts.DevuelveValor("producir", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc)='" & DgvEntradas.Item(18, i).Value.ToString.Trim & "' AND idprodu01=" & DgvEntradas.Item(21, i).Value & " AND Serie=" & DgvEntradas.Item(20, i).Value, "S")
-                Dim bResultado = Val(SumaEntProd) < Val(producir)
+                Dim bResultado = Val(SumaEntProd) >= Val(producir)
                 If bResultado = True Then
                     msg = msg & "La orden de produccion: " & DgvEntradas.Item(16, i).Value & " de la Serie: " & Trim(DgvEntradas.Item(6, i).Value) & " Se ha cerrado" & Chr(13) _
                     & "Código         : " & DgvEntradas.Item(0, i).Value & Chr(10) & "Componente     : " & DgvEntradas.Item(1, i).Value & Chr(10) _

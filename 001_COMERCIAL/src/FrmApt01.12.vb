@@ -23,6 +23,7 @@ Partial Public Class FrmApt01
             Dim msj As String = ""
             Dim cantAux As Double = 0
             For i As Integer = 0 To dts.Tables(0).Rows.Count - 1
+                cantAux = 0
                 For i_ As Integer = 0 To dgvMovExtra.RowCount - 1
                     Dim idprodDmg As String = dts.Tables(0)(i)(0).ToString.Trim
                     Dim idprodCurr As String = dgvMovExtra(0, i_).Value.ToString.Trim
@@ -175,7 +176,7 @@ Partial Public Class FrmApt01
     End Sub
 
     Private Sub dgvMovExtra_SelectionChanged(sender As Object, e As EventArgs) Handles dgvMovExtra.SelectionChanged
-        If (dgvMovExtra.CurrentCell.ColumnIndex = 9) = 0 Then
+        If dgvMovExtra.CurrentCell IsNot Nothing AndAlso (dgvMovExtra.CurrentCell.ColumnIndex = 9) = 0 Then
             btnGrid.Visible = -1
         End If
 
@@ -191,7 +192,6 @@ Partial Public Class FrmApt01
             p = dgvMovExtra.PointToScreen(p)
         End If
 
-        p = dgvMovExtra.PointToScreen(p)
         catalogoF3 = ""
         f.StartPosition = FormStartPosition.Manual
         GCampo1 = cmp1

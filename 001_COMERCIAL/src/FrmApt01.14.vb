@@ -4,7 +4,7 @@ Partial Public Class FrmApt01
     Private Sub btnAdmon_Click(sender As Object, e As EventArgs) Handles btnAdmon.Click
         Try
             ventana(False, pnlAdmon)
-            Dim res As String = iclsDevuelveDts.DevuelveValor("ident", "planea_produccion INNER JOIN mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01", "WHERE ALLTRIM(STR(orden)) + ALLTRIM(folio)='" & Me.CmbOrdPro.Text & "' AND ccodigop01='" & Me.TxtProd.Text & "' AND finicial<>{/ /}", "S")
+            Dim res As String = iclsDevuelveDts.DevuelveValor("ident", "planea_produccion INNER JOIN mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01", "WHERE ALLTRIM(STR(orden)) + ALLTRIM(folio)='" & Me.CmbOrdPro.Text.Replace("'", "''") & "' AND ccodigop01='" & Me.TxtProd.Text.Replace("'", "''") & "' AND finicial<>{/ /}", "S")
             If res.Trim = "NULL" Then
                 iclsLlenaControl.Mensaje(LblInfo, PicMsg, "El producto que intenta agregar no tiene fecha de inicio de producción", IMAGEN_ERROR)
                 limpiaCampos()
@@ -30,7 +30,7 @@ Partial Public Class FrmApt01
             Dim lote As String = dgvEntradas2.Item(19, filagridsalidas).Value
             lote = lote.Replace(tipoportomar, "Z")
             Dim stockLotes As Double = iclsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Lote='" & lote & "' AND Cidprodu01=" & dgvEntradas2.Item(6, filagridsalidas).Value, "S").Trim
-            Dim resta As Double = CDbl(dgvEntradas2.Item(4, filagridsalidas).Value) - stockLotes
+            Dim resta As Double = stockLotes - CDbl(dgvEntradas2.Item(4, filagridsalidas).Value)
             iclsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & resta & " WHERE Lote='" & lote & "' AND Cidprodu01=" & dgvEntradas2.Item(6, filagridsalidas).Value)
         Next
         dgvEntradas2.Rows.Clear()
@@ -79,6 +79,7 @@ Partial Public Class FrmApt01
                 Select Case iclsLlenaControl.AutorizaProceso(txtPwd.Text, PRIVILEGIO_ENTRADAS)
                     Case TIENE_PRIVILEGIO
                         generaSerie()
+                        TextBox1.Text = 1
 
                     Case NO_TIENE_PRIVILEGIO
                         iclsLlenaControl.Mensaje(LblInfo, PicMsg, "El usuario no tiene privilegios para realizar esta operación", IMAGEN_ERROR)
@@ -90,7 +91,6 @@ Partial Public Class FrmApt01
 
                 End Select
                 txtPwd.Text = ""
-                TextBox1.Text = 1
 
             Else
                 generaSerie()
@@ -141,8 +141,8 @@ Partial Public Class FrmApt01
         If iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ident=47 and ctipodoc=102", "S") Then
             If contSe <> CDbl(txtCantRes.Text) Then
                 MsgBox("No se permite capturar un valor diferente a: " + FormatNumber(txtCantRes.Text, iDecimalesUnidades))
+                Exit Sub
             End If
-            Exit Sub
         End If
 
         If contSe > CDbl(txtCantRes.Text) Then

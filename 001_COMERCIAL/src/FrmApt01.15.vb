@@ -36,7 +36,7 @@ Partial Public Class FrmApt01
 
 
                 For I2 = 0 To OdbConnection.lstCapas.Count - 1
-                    If OdbConnection.lstCapas.Item(I2).sPedimento = dgvSeries.Item(0, i).Value Then
+                    If OdbConnection.lstCapas.Item(I2).sPedimento = dgvSeries.Item(2, i).Value Then
                         MsgBox("El número de serie: " & dgvSeries.Item(2, i).Value & " ya existe en la colección, intente con otro")
                         dgvSeries.CurrentCell = dgvSeries.Rows(i).Cells(3)
                         ' A match here also stops before anything is removed or added.
@@ -151,9 +151,8 @@ Partial Public Class FrmApt01
 
         For i = 0 To OdbConnection.lstCapas.Count - 1
 
-            ' The stored order is upper-cased but the argument is compared as given, so it must
-            ' already be upper case to match.
-            If OdbConnection.lstCapas.Item(i).sCodigoP = scodigoP.Trim And UCase(OdbConnection.lstCapas.Item(i).sOrdProd) = sOrdProd1 Then
+            ' The stored order and the argument are both upper-cased before they are compared.
+            If OdbConnection.lstCapas.Item(i).sCodigoP = scodigoP.Trim And UCase(OdbConnection.lstCapas.Item(i).sOrdProd) = UCase(sOrdProd1) Then
                 sPos = sPos & i & ","
 
             End If

@@ -92,7 +92,9 @@ Partial Public Class FrmApt01
     Private Sub totalSel()
         Dim iCant As Integer = 0
         For i As Integer = 0 To Me.dgvSeriesDev.RowCount - 2
-            iCant = iCant + CInt(Me.dgvSeriesDev.Item(3, i).Value)
+            If Me.dgvSeriesDev.Item(2, i).Value = "1" Then
+                iCant = iCant + CInt(Me.dgvSeriesDev.Item(3, i).Value)
+            End If
         Next
         Me.txtCantidadSerie.Text = iCant
     End Sub

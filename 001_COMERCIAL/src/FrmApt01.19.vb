@@ -34,23 +34,25 @@ Partial Public Class FrmApt01
                     ' "12A5->OP", and seriedoc X makes it "12A5->OP_X". The key must equal the
                     ' combo text exactly. Quotes are doubled so the text can sit inside the SQL
                     ' literal.
-                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,cantidad,ent_prod", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC=NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and padre='0'").Tables(0)
+                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,cantidad,ent_prod", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC IS NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and padre='0'").Tables(0)
                 Else
-                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,admProductos.CNOMBREPRODUCTO,cantidad,ent_prod", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO", "where case when SERIEDOC='' or SERIEDOC=NULL then LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)) else RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) end = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and padre='0'").Tables(0)
+                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,admProductos.CNOMBREPRODUCTO,cantidad,ent_prod", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO", "where case when SERIEDOC='' or SERIEDOC IS NULL then LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)) else RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) end = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and padre='0'").Tables(0)
                 End If
             Else
                 ' Outside "General" the root is the product typed in TxtProd rather than the
                 ' padre='0' row, and the first quantity column comes from salida_act instead of
                 ' cantidad.
                 If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
-                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,salida_act,ent_prod", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC=NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and ccodigop01='" & Replace(TxtProd.Text, "'", "''") & "'").Tables(0)
+                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOP01,mgw10005.CNOMBREP01,salida_act,ent_prod", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.CIDPRODU01", "where IIF(SERIEDOC='' or SERIEDOC IS NULL,LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and ccodigop01='" & Replace(TxtProd.Text, "'", "''") & "'").Tables(0)
                 Else
-                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,admProductos.CNOMBREPRODUCTO,salida_act,ent_prod", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO", "where case when SERIEDOC='' or SERIEDOC=NULL then LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)) else RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) end = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and ccodigoproducto='" & Replace(TxtProd.Text, "'", "''") & "'").Tables(0)
+                    dtAxProd = iclsDevuelveDts.DevuelveDTS("CCODIGOPRODUCTO,admProductos.CNOMBREPRODUCTO,salida_act,ent_prod", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO", "where case when SERIEDOC='' or SERIEDOC IS NULL then LTRIM(rtrim( str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)) else RTRIM(LTRIM(str(orden,50)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) end = '" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "' and ccodigoproducto='" & Replace(TxtProd.Text, "'", "''") & "'").Tables(0)
                 End If
             End If
 
-            ' Only the first returned row is used, so the query must return at least one row.
-            AgregarNodo(1, dtAxProd(0)(0), dtAxProd(0)(1), dtAxProd(0)(2), dtAxProd(0)(3), sTipo)
+            ' Only the first returned row is used; when no row returns, no tree is built.
+            If dtAxProd.Rows.Count > 0 Then
+                AgregarNodo(1, dtAxProd(0)(0), dtAxProd(0)(1), dtAxProd(0)(2), dtAxProd(0)(3), sTipo)
+            End If
         Else
             btnSegui.Text = ">>"
             pnlSeguimiento.Visible = False
@@ -87,6 +89,7 @@ Partial Public Class FrmApt01
         Dim nodo As TreeGridNode
         nodo = New TreeGridNode
         Dim fuente As New Font(TreeGridView1.DefaultCellStyle.Font, FontStyle.Bold)
+        fuente.Dispose()
         Dim dtProd As DataTable
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dtProd = iclsDevuelveDts.DevuelveDTS("EP.padre,EP.codigo,EP.producto,EP.idprodu01,Ccodigop01,M05.Cnombrep01,EP.Comp_mt,EP.Cantidad,EP.Id_Molde,EP.Rh,comp_mt,EP.Proceso,EP.n_optimo,EP.nombre,totalprod,salida_act,totalprod-salida_act saldo,ent_prod,totalprod-ent_prod entregado,producir", "ESTRUC_PRODUCTO as EP INNER JOIN mgw10005 M05 ON EP.idprodu01=M05.cidprodu01 INNER JOIN planea_produccion PP ON EP.codigo=PP.codigo", "WHERE EP.padre='" & Replace(codigoP, "'", "''") & "' AND IIF(SERIEDOC='' or SERIEDOC=NULL,LTRIM(rtrim( str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),rtrim(ltrim(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))='" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "'").Tables(0)
@@ -98,6 +101,7 @@ Partial Public Class FrmApt01
         ' salida_act). The flag is read again on every recursive call.
         Dim band As Boolean = iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ctipodoc=102 and ident=44", "B")
         For f = 0 To dtProd.Rows.Count - 1
+            nodo = Nothing
             Dim lcodigoP As String = dtProd.Rows(f)("codigo")
             Dim bandera As String = Nothing
             Dim add As String = Nothing
@@ -134,7 +138,7 @@ Partial Public Class FrmApt01
             Else
                 iTipoBandera = bandera
             End If
-            nodo.ImageIndex = iTipoBandera
+            If nodo IsNot Nothing Then nodo.ImageIndex = iTipoBandera
             If sTipo = "General" = True Then
                 If dtProd.Rows(f)("n_optimo").ToString.Trim = "4" = True Or dtProd.Rows(f)("n_optimo").ToString.Trim = "2" = True Or dtProd.Rows(f)("n_optimo").ToString.Trim = "1" = True Then
                     ' codigoP is ByRef, so this assignment also overwrites the caller's variable.

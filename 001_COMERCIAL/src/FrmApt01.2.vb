@@ -88,10 +88,12 @@ Partial Public Class FrmApt01
                 Panel18.Visible = True
             End If
 
-            ' The returned text is converted to Boolean. Text that is neither True/False nor
-            ' numeric throws, and the Catch below ends the load before nuevo and the worker run,
-            ' so the form stays locked.
-            If iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim Then
+            ' The returned text is converted to Boolean; empty text and "NULL" (no row or no
+            ' value) count as False. Other text that is neither True/False nor numeric throws,
+            ' and the Catch below ends the load before nuevo and the worker run, so the form
+            ' stays locked.
+            Dim sValidar As String = iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim
+            If sValidar <> "" AndAlso sValidar <> "NULL" AndAlso CBool(sValidar) Then
                 TxtFecha.Visible = True
                 dtpfechaMov.Visible = True
                 dtpfechaMov.Enabled = True

@@ -37,8 +37,8 @@ Partial Public Class FrmApt01
                             Exit Sub
                         End If
                     Else
-                        ' Only an increase needs authorization. A decrease skips this block and
-                        ' still reaches the write-back from cDiferencia below.
+                        ' Only an increase needs authorization. A decrease skips it and copies the
+                        ' typed value into cDiferencia before the write-back below.
                         If dValAnt < DgvEntradas.Item(cCantidadAt.Index, e.RowIndex).Value Then
                             Dim iUsr As Integer
                             ' Result 1 accepts the change and 2 means the user lacks privileges.
@@ -62,6 +62,8 @@ Partial Public Class FrmApt01
                             ' The password is cleared after every attempt, so the next increase
                             ' has to be authorized again.
                             txtPwd.Text = ""
+                        Else
+                            DgvEntradas.Item(cDiferencia.Index, e.RowIndex).Value = FormatNumber(DgvEntradas.Item(cCantidadAt.Index, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
                         End If
                     End If
                     ' Every path that gets here overwrites the typed quantity with the value in
@@ -137,8 +139,11 @@ Partial Public Class FrmApt01
                         ' sTipo is set to "ALMACEN" only around the picker call and cleared right
                         ' after, so later lookups do not see it.
                         OdbConnection.sTipo = "ALMACEN"
-                        dgvSubProd.Item(Cantidad.Index, e.RowIndex).Value = FormatNumber(catalogoF3(dgvSubProd.Item(cAlmacen.Index, e.RowIndex).Value, "", "", "", "", Frmvts09), OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False)
-                        OdbConnection.sTipo = ""
+                        Try
+                            dgvSubProd.Item(Cantidad.Index, e.RowIndex).Value = FormatNumber(catalogoF3(dgvSubProd.Item(cAlmacen.Index, e.RowIndex).Value, "", "", "", "", Frmvts09), OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False)
+                        Finally
+                            OdbConnection.sTipo = ""
+                        End Try
                         ' Frmvts09 is disposed after each use, so the next click sets up a fresh
                         ' instance.
                         Frmvts09.Dispose()

@@ -25,11 +25,11 @@ Partial Public Class FrmApt01
                 'si trabaja con lote capturado en la partida
                 If lAsignaLote Then
                     ' The lot is stored as three comma-separated parts. Without setting 67, column
-                    ' 1 fills the first two parts and the third is empty, e.g. "OP5,OP5,".
+                    ' 1 fills the first two parts and the commercial lot in column 3 the third.
                     lote = dgvCapaMulti.Item(1, i).Value & "," & dgvCapaMulti.Item(2, i).Value & "," & dgvCapaMulti.Item(3, i).Value
 
                 Else
-                    lote = dgvCapaMulti.Item(1, i).Value & "," & dgvCapaMulti.Item(1, i).Value & "," & ""
+                    lote = dgvCapaMulti.Item(1, i).Value & "," & dgvCapaMulti.Item(1, i).Value & "," & dgvCapaMulti.Item(3, i).Value
 
                 End If
 
@@ -155,10 +155,10 @@ Partial Public Class FrmApt01
 
 
     ''' <summary>
-    ''' The start serial is split by character class: all digits, wherever they sit, form the
-    ''' counter and every other character forms the prefix. For example, "A10B5" gives prefix "AB"
-    ''' and counter 105, so rows read AB105, AB106 and so on. A value like "L007" becomes L007, L8,
-    ''' L9, because the counter is re-read as an integer.
+    ''' The start serial is split at its trailing digits: they form the counter and everything
+    ''' before them forms the prefix. For example, "A10B5" gives prefix "A10B" and counter 5, so
+    ''' rows read A10B5, A10B6 and so on. A value like "L007" becomes L007, L008, L009, because
+    ''' the counter keeps its width.
     ''' </summary>
     Private Sub ToolStripButton18_Click(sender As Object, e As EventArgs) Handles ToolStripButton18.Click
 
@@ -172,7 +172,8 @@ Partial Public Class FrmApt01
                 If Mid(txtSerieInicio.Text, i, 1) Like "#" Then
                     num += Mid(txtSerieInicio.Text, i, 1)
                 Else
-                    time += Mid(txtSerieInicio.Text, i, 1)
+                    time += num + Mid(txtSerieInicio.Text, i, 1)
+                    num = ""
                 End If
             Next
 
@@ -190,7 +191,7 @@ Partial Public Class FrmApt01
                 For i As Integer = 0 To CInt(txtTotalSerie.Text) - 1
                     ' Column 7 is set to "1" so the save loop counts every generated row.
                     dgvCapaMulti.Rows.Add(time + num, txtLoteMasivo.Text, txtLoteProd.Text, txtLoteCom.Text, dtpFabricacion.Value, dtpCaducudad.Value, "", "1", "", "", My.Resources.nada)
-                    num = CInt(num) + 1
+                    num = (CInt(num) + 1).ToString().PadLeft(num.Length, "0"c)
                 Next
 
                 ToolStrip1.Enabled = 1

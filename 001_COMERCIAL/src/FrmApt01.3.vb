@@ -9,7 +9,7 @@ Partial Public Class FrmApt01
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("IIF(seriedoc='',ALLTRIM(STR(orden,50))+ALLTRIM(folio + '->' + tipodoc),ALLTRIM(STR(orden,50))+ALLTRIM(folio) + '->' + ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)) as codigo,M.Ccodigop01,M.Cnombrep01,M.Cidprodu01,U.Cnombreu01,P.Ident", "Planea_Produccion as P INNER JOIN MGW10005 as M ON P.Idprodu01=M.Cidprodu01 INNER JOIN Mgw10026 as U ON M.Cidunida01=U.Cidunidad", _
                                                            "WHERE seccion=1 OR seccion=2").Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                dtMovimientos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio+'->'+tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as codigo,M.CCODIGOPRODUCTO,M.CNOMBREPRODUCTO,M.CIDPRODUCTO,U.CNOMBREUNIDAD,P.Ident", "Planea_Produccion as P INNER JOIN admProductos as M ON P.Idprodu01=M.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso as U ON M.CIDUNIDADBASE=U.Cidunidad", _
+                dtMovimientos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio+'->'+tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as codigo,M.CCODIGOPRODUCTO,M.CNOMBREPRODUCTO,M.CIDPRODUCTO,U.CNOMBREUNIDAD,P.Ident", "Planea_Produccion as P INNER JOIN admProductos as M ON P.Idprodu01=M.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso as U ON M.CIDUNIDADBASE=U.Cidunidad", _
                                                            "WHERE seccion=1 OR seccion=2").Tables(0)
             Else
                 dtMovimientos = iclsDevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(PP.orden,50)+PP.folio))+'->'+PP.tipodoc as codigo,OP.ProductKey,OP.ProductName,OP.ProductID,OP.unit,PP.Ident", "Planea_Produccion PP INNER JOIN orgProduct OP ON PP.Idprodu01=OP.ProductID", _
@@ -23,7 +23,7 @@ Partial Public Class FrmApt01
                 dtOrdProd = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio+'->'+tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as codigo,cnombrep01 Descripcion,ident identificador,orden,folio,tipodoc", "Planea_Produccion INNER JOIN admDocumentos ON (Planea_Produccion.orden=admDocumentos.cfolio and Planea_Produccion.seriedoc=admDocumentos.CSERIEDOCUMENTO)",
                                                         "WHERE padre='0' AND estado=0 AND Cancel_vir=0 and admDocumentos.CIDCONCEPTODOCUMENTO=" & sIdConcep & " AND admDocumentos.ccancelado =0 AND serie=1 AND (admDocumentos.CUNIDADESPENDIENTES >= 0 OR  admDocumentos.CIMPORTEEXTRA2=1) and tipodoc='P' and bcierrecos=0").Tables(0)
             Else
-                dtOrdProd = iclsDevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(PP.orden,50)+PP.folio))+'->'+PP.tipodoc as codigo,cnombrep01 Descripcion,ident identificador", "Planea_Produccion PP INNER JOIN docDocument D ON PP.orden =D.DocumentID", _
+                dtOrdProd = iclsDevuelveDts.DevuelveDTS("RTRIM(LTRIM(STR(PP.orden,50)+PP.folio))+'->'+PP.tipodoc as codigo,cnombrep01 Descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc", "Planea_Produccion PP INNER JOIN docDocument D ON PP.orden =D.DocumentID", _
                                                        "WHERE PP.padre='0' AND PP.estado=0 AND PP.Cancel_vir=0 AND D.DocumentTypeID=40 AND D.CancelledOn is NULL AND PP.serie=1 AND (D.StatusDeliveryID = 3) AND PP.tipodoc='P' AND PP.bcierrecos=0 AND D.OwnedBusinessEntityID = " & OdbConnection.iIdEmpresa & "").Tables(0)
             End If
 
@@ -114,7 +114,7 @@ Partial Public Class FrmApt01
             Else
                 If IIf(Me.txtCant.Text = "", 0, Me.txtCant.Text) > Me.txtCantRes.Text Then
                     Dim i As Byte = ValidaUsuario(Trim(Me.txtPwd.Text))
-                    If i > 0 Then
+                    If i = 4 Then
                         checarDatos()
                     End If
                 Else

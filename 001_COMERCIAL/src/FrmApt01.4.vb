@@ -144,7 +144,7 @@ Partial Public Class FrmApt01
                             txtCant.Text = "0"
                         End If
                         If CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", " WHERE Ctipodoc=101 AND ident=34", "S")) Or hayConfigEP1 Then 'Si valida cant. producida
-                            If CDbl(txtCant.Text) >= CDbl(txtCantProd.Text) = False Then
+                            If CDbl(txtCant.Text) >= CDbl(txtCantProd.Text) Then
                                 agregar(1)
                             ElseIf CDbl(txtCant.Text) < CDbl(txtCantProd.Text) Then
                                 If txtPwd.Text <> "" Then

@@ -13,12 +13,12 @@ Partial Public Class FrmApt01
 
                 Dim cAlmacen As String
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    cAlmacen = iclsDevuelveDts.DevuelveValor("Ccodigoa01", "Mgw10003", "WHERE Ccodigoa01='" & TxtAlm.Text & "'", "S").Trim
+                    cAlmacen = iclsDevuelveDts.DevuelveValor("Ccodigoa01", "Mgw10003", "WHERE Ccodigoa01='" & TxtAlm.Text.Replace("'", "''") & "'", "S").Trim
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                    cAlmacen = iclsDevuelveDts.DevuelveValor("CCODIGOALMACEN", "admAlmacenes", "WHERE CCODIGOALMACEN='" & TxtAlm.Text & "'", "S").Trim
+                    cAlmacen = iclsDevuelveDts.DevuelveValor("CCODIGOALMACEN", "admAlmacenes", "WHERE CCODIGOALMACEN='" & TxtAlm.Text.Replace("'", "''") & "'", "S").Trim
 
                 Else
-                    cAlmacen = iclsDevuelveDts.DevuelveValor("DepotID", "orgDepot", "WHERE DepotID='" & TxtAlm.Text & "'", "S").Trim
+                    cAlmacen = iclsDevuelveDts.DevuelveValor("DepotID", "orgDepot", "WHERE DepotID='" & TxtAlm.Text.Replace("'", "''") & "'", "S").Trim
                 End If
                 If cAlmacen = "NULL" Then
                     iclsLlenaControl.Mensaje(LblInfo, PicMsg, "El código del almacén no existe", 1)
@@ -89,7 +89,7 @@ Partial Public Class FrmApt01
                             'Validar registro de series.
                             If Serly = True Then
                                 Dim oDts As DataSet = iclsDevuelveDts.DevuelveDTS("serie,proceso,producir,pxhora,Finicial,Tinicial,maquina,molde,diacomplet,turnodiari,Horaini,Diaadi,Turnoadi,tblturnos.Idturno,Ent_prod,bnolaboral,Durhoras,Ffinal,Tfinal,Horas_ext,producir",
-                                                                                "planea_produccion INNER JOIN tblturnos ON planea_produccion.idturno =tblturnos.idturno", "WHERE RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio)) + '->' + RTRIM(LTRIM(tipodoc))+RTRIM(LTRIM(" & scmd & "))='" & txtOrdProd.Text.Trim & "' and Idprodu01=" & idprod & " AND serie=" & txtSerie.Text, 0)
+                                                                                "planea_produccion INNER JOIN tblturnos ON planea_produccion.idturno =tblturnos.idturno", "WHERE RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio)) + '->' + RTRIM(LTRIM(tipodoc))+RTRIM(LTRIM(" & scmd & "))='" & txtOrdProd.Text.Trim & "' and Idprodu01=" & idprod & " AND serie=" & Val(txtSerie.Text).ToString(System.Globalization.CultureInfo.InvariantCulture), 0)
                                 Dim hrEntProd As String = oDts.Tables(0).Rows(0)("Horaini")
                                 Dim pos As Integer = 0
                                 hrEntProd = hrEntProd.Replace(".", ":")
@@ -99,7 +99,7 @@ Partial Public Class FrmApt01
                                 Dim dtAct As Date = Now
                                 For indx As Integer = 1 To 3
                                     drHrTurn = iclsDevuelveDts.DevuelveValor("Horat" & indx, "tblturnos",
-                                                                             "WHERE idturno=" & oDts.Tables(0).Rows(0)(0), "S")
+                                                                             "WHERE idturno=" & oDts.Tables(0).Rows(0)("Idturno"), "S")
 
                                     dtTurn = dtTurn.AddHours(drHrTurn)
                                     If dtAct < dtTurn Then
@@ -272,13 +272,13 @@ Partial Public Class FrmApt01
                         End If
                         Dim prodID As String
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            prodID = iclsDevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "WHERE ccodigop01='" & TxtProd.Text & "'", "S")
+                            prodID = iclsDevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "WHERE ccodigop01='" & TxtProd.Text.Replace("'", "''") & "'", "S")
                         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                             prodID = iclsDevuelveDts.DevuelveValor("cidproducto", "admProductos",
-                                                                   "WHERE ccodigoproducto='" & TxtProd.Text & "'", "S")
+                                                                   "WHERE ccodigoproducto='" & TxtProd.Text.Replace("'", "''") & "'", "S")
                         Else
                             prodID = iclsDevuelveDts.DevuelveValor("ProductID", "orgProduct",
-                                                                   "WHERE ProductKey='" & TxtProd.Text & "'", "S")
+                                                                   "WHERE ProductKey='" & TxtProd.Text.Replace("'", "''") & "'", "S")
 
                         End If
                         Dim ordprod As String
@@ -361,10 +361,10 @@ Partial Public Class FrmApt01
                             For x = 0 To DgvEntradas.RowCount - 2
                                 Dim valida As Boolean
                                 valida = TxtProd.Text = DgvEntradas.Item(0, x).Value And
-                                         CmbOrdPro.Text.Trim = DgvEntradas.Item(1, x).Value And
-                                         TxtAlm.Text = DgvEntradas.Item(3, x).Value
+                                         CmbOrdPro.Text.Trim = DgvEntradas.Item(5, x).Value And
+                                         TxtAlm.Text = DgvEntradas.Item(2, x).Value
                                 If valida Then
-                                    DgvEntradas.Item(5, x).Value =
+                                    DgvEntradas.Item(4, x).Value =
                                         FormatNumber((CDbl(DgvEntradas.Item(4, x).Value) + CDbl(txtCant.Text)), 2, -2, -2)
 
                                     Exit Sub
@@ -433,14 +433,14 @@ Partial Public Class FrmApt01
                                                                                                  "S").Trim
                         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
 
-                            DgvEntradas.Rows(cont).Cells(10).Value =
+                            DgvEntradas.Rows(cont).Cells(8).Value =
                                 iclsDevuelveDts.DevuelveValor("CIDALMACEN", "admAlmacenes",
                                                               "WHERE CCODIGOALMACEN='" & TxtAlm.Text.Trim() & "'",
                                                               "S").Trim
 
                         Else
 
-                            DgvEntradas.Rows(cont).Cells(5).Value =
+                            DgvEntradas.Rows(cont).Cells(8).Value =
                                iclsDevuelveDts.DevuelveValor("DepotID", "orgDepot",
                                                              "WHERE DepotID='" & TxtAlm.Text.Trim() & "'",
                                                              "S").Trim
@@ -454,12 +454,12 @@ Partial Public Class FrmApt01
                                                                                                  MaskedTextBox1.Text & "'",
                                                                                                  "S")
                         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                            DgvEntradas.Rows(cont).Cells(10).Value =
+                            DgvEntradas.Rows(cont).Cells(7).Value =
                                 iclsDevuelveDts.DevuelveValor("CIDUNIDAD", "admUnidadesMedidaPeso",
                                                               "WHERE CNOMBREUNIDAD ='" & MaskedTextBox1.Text & "'",
                                                               "S")
                         Else
-                            DgvEntradas.Rows(cont).Cells(6).Value =
+                            DgvEntradas.Rows(cont).Cells(7).Value =
                                 iclsDevuelveDts.DevuelveValor("top 1 engRefCombo.ComboID",
                                                               "planea_produccion INNER JOIN orgProduct ON planea_produccion.idprodu01 = orgProduct.ProductID inner join engRefCombo on orgProduct.Unit = engRefCombo.ItemValue",
                                                               "WHERE orgProduct.Unit ='" & MaskedTextBox1.Text & "'",
@@ -479,7 +479,7 @@ Partial Public Class FrmApt01
 
                         Dim descrips As String = txtDescrip.Text
                         descrips = descrips.Substring(descrips.IndexOf(">") + 1)
-                        DgvEntradas.Rows(cont).Cells(2).Value = descrips
+                        DgvEntradas.Rows(cont).Cells(3).Value = descrips
                         DgvEntradas.CurrentCell = DgvEntradas.Rows(cont).Cells(0)
                         DgvEntradas.Rows(cont).Cells(17).Value = sCostoMP
                         DgvEntradas.Rows(cont).Cells(18).Value = sCostoServ

@@ -265,7 +265,7 @@ Partial Public Class FrmApt01
         tsbAgregar.Enabled = False
         tsbEliminar.Enabled = False
         tsbGuardar.Enabled = False
-        ProgressBar1.Visible = True
+        ProgressBar1.Visible = False
         txtOrdP.Clear()
         iclsLlenaControl.Mensaje(LblInfo, PicMsg, "Proceso terminado", 3)
         PicMsg.Focus()

@@ -41,22 +41,22 @@ Partial Public Class FrmApt01
 
                     If CmbOrdPro.Text.Contains("_") Then
 
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)='" & CmbOrdPro.Text & "' AND Ctipopro01 <> 2 AND Movdestino=0 AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)='" & CmbOrdPro.Text.Replace("'", "''") & "' AND Ctipopro01 <> 2 AND Movdestino=0 AND "
                     Else
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ ALLTRIM(tipodoc)='" & CmbOrdPro.Text & "' AND SERIEDOC = '' AND Ctipopro01 <> 2 AND Movdestino=0 AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ ALLTRIM(tipodoc)='" & CmbOrdPro.Text.Replace("'", "''") & "' AND SERIEDOC = '' AND Ctipopro01 <> 2 AND Movdestino=0 AND "
                     End If
 
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
 
                     If CmbOrdPro.Text.Contains("_") Then
 
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))='" & CmbOrdPro.Text & "' AND CTIPOPRODUCTO <> 2 AND Movdestino=0 AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))='" & CmbOrdPro.Text.Replace("'", "''") & "' AND CTIPOPRODUCTO <> 2 AND Movdestino=0 AND "
                     Else
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))='" & CmbOrdPro.Text & "' AND SERIEDOC = '' AND CTIPOPRODUCTO <> 2 AND Movdestino=0 AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))='" & CmbOrdPro.Text.Replace("'", "''") & "' AND SERIEDOC = '' AND CTIPOPRODUCTO <> 2 AND Movdestino=0 AND "
                     End If
 
                 Else
-                    OdbConnection.GCondicion = "WHERE (PP.seccion=1 OR PP.seccion=2) AND RTRIM(LTRIM(STR(PP.orden)+PP.folio+'->'+PP.tipodoc))='" & CmbOrdPro.Text & "' AND OP.ProductTypeID <> 4 AND PP.Movdestino=0 AND "
+                    OdbConnection.GCondicion = "WHERE (PP.seccion=1 OR PP.seccion=2) AND RTRIM(LTRIM(STR(PP.orden)+PP.folio+'->'+PP.tipodoc))='" & CmbOrdPro.Text.Replace("'", "''") & "' AND OP.ProductTypeID <> 4 AND PP.Movdestino=0 AND "
 
                 End If
 
@@ -70,22 +70,22 @@ Partial Public Class FrmApt01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
 
                     If CmbOrdPro.Text.Contains("_") Then
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)='" & CmbOrdPro.Text & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0" & sProducir & " AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ ALLTRIM(tipodoc)+'_'+ALLTRIM(seriedoc)='" & CmbOrdPro.Text.Replace("'", "''") & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0" & sProducir & " AND "
                     Else
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ tipodoc='" & CmbOrdPro.Text & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0" & sProducir & " AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND ALLTRIM(STR(orden,50))+ALLTRIM(folio)+'->'+ tipodoc='" & CmbOrdPro.Text.Replace("'", "''") & "' AND Ctipopro01 <> 2 AND fcierre = {/ /} AND Estado=0 AND Movdestino=0" & sProducir & " AND "
                     End If
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
 
                     If CmbOrdPro.Text.Contains("_") Then
 
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))='" & CmbOrdPro.Text & "' AND CTIPOPRODUCTO <> 2 AND fcierre IS NULL AND Estado=0 AND Movdestino=0" & sProducir & " AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))='" & CmbOrdPro.Text.Replace("'", "''") & "' AND CTIPOPRODUCTO <> 2 AND fcierre IS NULL AND Estado=0 AND Movdestino=0" & sProducir & " AND "
                     Else
-                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))='" & CmbOrdPro.Text & "' AND CTIPOPRODUCTO <> 2 AND fcierre IS NULL AND Estado=0 AND Movdestino=0" & sProducir & " AND "
+                        OdbConnection.GCondicion = "WHERE (seccion=1 OR seccion=2) AND RTRIM(LTRIM(STR(orden,50)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))='" & CmbOrdPro.Text.Replace("'", "''") & "' AND CTIPOPRODUCTO <> 2 AND fcierre IS NULL AND Estado=0 AND Movdestino=0" & sProducir & " AND "
                     End If
 
                 Else
 
-                    OdbConnection.GCondicion = "WHERE (PP.seccion=1 OR PP.seccion=2) AND RTRIM(LTRIM(STR(PP.orden)+PP.folio+'->'+PP.tipodoc))='" & CmbOrdPro.Text & "' AND OP.ProductTypeID <> 4 AND PP.fcierre IS NULL AND PP.Estado=0 AND PP.Movdestino=0 AND "
+                    OdbConnection.GCondicion = "WHERE (PP.seccion=1 OR PP.seccion=2) AND RTRIM(LTRIM(STR(PP.orden)+PP.folio+'->'+PP.tipodoc))='" & CmbOrdPro.Text.Replace("'", "''") & "' AND OP.ProductTypeID <> 4 AND PP.fcierre IS NULL AND PP.Estado=0 AND PP.Movdestino=0 AND "
 
                 End If
 
@@ -283,7 +283,7 @@ Partial Public Class FrmApt01
                                     ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                                         cmbAlmAdmon.SelectedValue = iclsDevuelveDts.DevuelveValor("CCODIGOALMACEN", "admAlmacenes", "WHERE Cidalmacen=" & idAlmacen, "S")
                                     Else
-                                        cmbAlmAdmon.SelectedValue = iclsDevuelveDts.DevuelveDTS("DepotID", "orgDepot", "where DepotID = " & idAlmacen & " and OwnedBusinessEntityID = " & OdbConnection.iIdEmpresa, 0).Tables(0)
+                                        cmbAlmAdmon.SelectedValue = iclsDevuelveDts.DevuelveValor("DepotID", "orgDepot", "where DepotID = " & idAlmacen & " and OwnedBusinessEntityID = " & OdbConnection.iIdEmpresa, "S")
                                     End If
 
                                 End If
@@ -805,7 +805,7 @@ Partial Public Class FrmApt01
                                     btnMulti.Visible = False
 
                                     For i = 0 To dtLotes.Rows.Count - 1
-                                        dgvCapaMulti.Rows.Add(dtLotes(i)(0), dtLotes(i)(1), dtLotes(i)(0), dtLotes(i)(3), FormatDateTime(CDate(dtLotes(i)(4)), DateFormat.ShortDate), FormatDateTime(CDate(dtLotes(i)(5)), DateFormat.LongDate), "", "0", dtLotes(i)(4), "", My.Resources.nada)
+                                        dgvCapaMulti.Rows.Add(dtLotes(i)(0), dtLotes(i)(1), dtLotes(i)(2), dtLotes(i)(3), FormatDateTime(CDate(dtLotes(i)(4)), DateFormat.ShortDate), FormatDateTime(CDate(dtLotes(i)(5)), DateFormat.LongDate), "", "0", dtLotes(i)(4), "", My.Resources.nada)
                                     Next
                                 Else
 

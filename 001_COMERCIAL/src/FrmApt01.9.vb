@@ -211,7 +211,7 @@ Partial Public Class FrmApt01
             ' An empty code means the search was cancelled, and the warehouse stays unchanged.
             If FrmGen002_Busquedas.GCodigo <> "" Then
                 TxtAlm.Text = FrmGen002_Busquedas.GCodigo
-                mktAlmacen.Text = iclsDevuelveDts.DevuelveValor(CStr(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "UPPER(cnombrea01)", "UPPER(cnombrealmacen)")), CStr(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10003", "admalmacenes")), "WHERE " & CStr(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccodigoa01='", "ccodigoalmacen='")) & TxtAlm.Text.Replace("'", "''") & "'", "S")
+                mktAlmacen.Text = iclsDevuelveDts.DevuelveValor(CStr(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "UPPER(cnombrea01)", IIf(OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL", "UPPER(cnombrealmacen)", "UPPER(DepotName)"))), CStr(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10003", IIf(OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL", "admalmacenes", "orgDepot"))), "WHERE " & CStr(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccodigoa01='", IIf(OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL", "ccodigoalmacen='", "DepotID='"))) & TxtAlm.Text.Replace("'", "''") & "'", "S")
                 idAlmacen = FrmGen002_Busquedas.Gidentificador
                 ' Stock is refreshed only for exits, because entries keep it hidden.
                 If OdbConnection.tipoMovimiento = "Salida" Then 'Si es salida de productos del inventario

@@ -200,6 +200,7 @@ Partial Public Class FrmCng01
             dttUsuarios.Columns.Remove("autoproces")
 
         Catch ex As Exception
+            OdbConnection.CreaConnection(rutactual, OdbConnection.sTipoSistema)
             MessageBox.Show(ex.Message)
         End Try
 

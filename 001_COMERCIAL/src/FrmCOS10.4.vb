@@ -37,7 +37,7 @@ Partial Public Class FrmCos10
                   "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01 inner join tblfactorServ FS on PP.idprodu01=FS.idprodu01",
                   "where BETWEEN(orden," + foli1 + "," + foli2 + ") and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
                 Else
-                    dtsmovs = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
+                    dtsmovs = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
                   "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO inner join tblfactorServ FS on PP.idprodu01=FS.idprodu01",
                   "where orden between " + foli1 + " and " + foli2 + " and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
                 End If

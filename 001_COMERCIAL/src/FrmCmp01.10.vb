@@ -70,12 +70,16 @@ Partial Public Class FrmCmp01
                         Dim CalculoCosto As Double
                         CalculoCosto = 0
 
+                        Dim sIdProducto As String
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             ' Doubling apostrophes keeps a product code that contains one inside
                             ' the SQL string literal.
-                            CalculoCosto = claseCalculaCosto.CalculaCosto(CInt(ICLSdevuelveDts.DevuelveValor("Cidprodu01", "Mgw10005", "WHERE Ccodigop01='" & Replace(CStr(DgvCompras.Item(Ccodigo.Index, e.RowIndex).Value), "'", "''") & "'", "S")))
+                            sIdProducto = ICLSdevuelveDts.DevuelveValor("Cidprodu01", "Mgw10005", "WHERE Ccodigop01='" & Replace(CStr(DgvCompras.Item(Ccodigo.Index, e.RowIndex).Value), "'", "''") & "'", "S")
                         Else
-                            CalculoCosto = claseCalculaCosto.CalculaCosto(CInt(ICLSdevuelveDts.DevuelveValor("CIDPRODUCTO", "admProductos", "WHERE CCODIGOPRODUCTO='" & Replace(CStr(DgvCompras.Item(Ccodigo.Index, e.RowIndex).Value), "'", "''") & "'", "S")))
+                            sIdProducto = ICLSdevuelveDts.DevuelveValor("CIDPRODUCTO", "admProductos", "WHERE CCODIGOPRODUCTO='" & Replace(CStr(DgvCompras.Item(Ccodigo.Index, e.RowIndex).Value), "'", "''") & "'", "S")
+                        End If
+                        If sIdProducto <> "NULL" Then
+                            CalculoCosto = claseCalculaCosto.CalculaCosto(CInt(sIdProducto))
                         End If
 
                         ' A cost of zero or less leaves the typed price unchanged.
@@ -139,7 +143,7 @@ Partial Public Class FrmCmp01
 
             ElseIf columna = Cdescuento1.Index Then
                 ' The "%" added here is what calculo strips off before using the discount.
-                DgvCompras.Item(columna, e.RowIndex).Value = FormatNumber(DgvCompras.Item(e.ColumnIndex, e.RowIndex).Value, decPrecio, vbFalse, vbFalse, vbFalse) & "%"
+                DgvCompras.Item(columna, e.RowIndex).Value = FormatNumber(Replace(CStr(DgvCompras.Item(e.ColumnIndex, e.RowIndex).Value), "%", ""), decPrecio, vbFalse, vbFalse, vbFalse) & "%"
                 calculo(e.RowIndex)
             End If
             ' Clears the tracked keystrokes so the next cell edit starts from empty.
@@ -170,17 +174,10 @@ Partial Public Class FrmCmp01
             If columna = Ccantidad.Index Or columna = Cprecio.Index Or columna = Cdescuento1.Index Then
                 If Char.IsDigit(ca) Or ca = ControlChars.Back Or ca = "." Then
                     If ca = "." Then
-                        If textGrid.Contains(".") Then
-                            Dim arr1 As Array = textGrid.Split(".")
-                            ' With bandera 2 and cad 2, a point is accepted only while the part
-                            ' before the first point is shorter than 2 and textGrid has at most 4
-                            ' characters.
-                            If arr1(0).ToString.Length < cad And (textGrid.Length > bandera + cad - 1 + 1) = False Then
-                                textGrid = textGrid & ca
-                                e.Handled = False
-                            Else
-                                e.Handled = True
-                            End If
+                        ' A point is refused when the text it does not replace already holds one.
+                        Dim txt As TextBox = CType(sender, TextBox)
+                        If txt.Text.Remove(txt.SelectionStart, txt.SelectionLength).Contains(".") Then
+                            e.Handled = True
                         Else
                             ' With bandera 2 and cad 2, a first point is accepted only while
                             ' textGrid has at most 3 characters.

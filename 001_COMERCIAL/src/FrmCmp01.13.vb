@@ -102,7 +102,8 @@ Partial Public Class FrmCmp01
                 Else 'Estamos en modificar
                     If DgvCompras.Item(Ccodigo.Index, i).Value <> "" Then
                         Dim CidMovint As Integer = DgvCompras.Item(CidMov.Index, i).Value
-                        Dim FechaE As Date = DgvCompras.Item(Cfechaext.Index, i).Value
+                        Dim FechaE As Date
+                        If DgvCompras.Item(Cfechaext.Index, i).Value <> "" Then FechaE = DgvCompras.Item(Cfechaext.Index, i).Value
                         Dim Folioc As Integer = txtFolio.Text
                         Dim Codconcepto As String = cmbConceptoCom.SelectedValue.ToString.Trim
                         Dim cadena1 As String = ""
@@ -132,14 +133,16 @@ Partial Public Class FrmCmp01
                             If lr_err <> 0 Then MensajeError(lr_err)
 
                             'Grabar los campos de Fecha extra Cfechaex 01 del movimiento, buscar externamente
-                            If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                cadena1 = "Cfechaex01"
-                                cadena2 = FechaE.ToString("MM/dd/yyyy")
-                                lr_err = SDK_ADMW.fSetDatoMovimiento(cadena1, cadena2)
-                            Else
-                                cadena2 = "CFECHAEXTRA"
-                                cadena1 = FechaE.ToString("MM/dd/yyyy")
-                                lr_err = SDK_ADMW.fSetDatoMovimiento(cadena2, cadena1)
+                            If DgvCompras.Item(Cfechaext.Index, i).Value <> "" Then
+                                If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                                    cadena1 = "Cfechaex01"
+                                    cadena2 = FechaE.ToString("MM/dd/yyyy")
+                                    lr_err = SDK_ADMW.fSetDatoMovimiento(cadena1, cadena2)
+                                Else
+                                    cadena2 = "CFECHAEXTRA"
+                                    cadena1 = FechaE.ToString("MM/dd/yyyy")
+                                    lr_err = SDK_ADMW.fSetDatoMovimiento(cadena2, cadena1)
+                                End If
                             End If
 
                             If lr_err <> 0 Then MensajeError(lr_err)
@@ -245,6 +248,11 @@ Partial Public Class FrmCmp01
             End If
 
         Catch ex As Exception
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & ivaEmpresa)
+            Else
+                IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & ivaEmpresa)
+            End If
             MessageBox.Show(ex.Message)
         End Try
 

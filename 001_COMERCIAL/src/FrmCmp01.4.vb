@@ -149,9 +149,11 @@ Partial Public Class FrmCmp01
                 If cImporte <> "NULL" Then
                     txtTipo.Text = cImporte
                     ' The detail group is enabled only once a rate is known. When the rate is
-                    ' missing, it is left as it was.
+                    ' missing, the rate box is cleared and the group is disabled.
                     grbDetalle.Enabled = True
                 Else
+                    txtTipo.Text = ""
+                    grbDetalle.Enabled = False
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No se ha cargado el tipo de Cambio... favor de cargar el tipo de cambio en el sistema Administrativo", 3)
                     picMensajes.Focus()
                 End If

@@ -355,6 +355,30 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
+    ' Órden de compra: tras un proveedor en pesos (tipo de cambio 1.00), uno en dólares sin tipo de cambio
+    ' del día deja el tipo de cambio vacío y los detalles cerrados: ninguna partida con el 1.00 anterior.
+    <Fact>
+    Public Sub ProveedorSinTipoDeCambioNoConservaElAnterior()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM admClientes WHERE CIDCLIENTEPROVEEDOR IN (9351, 9352)")
+        Sql("INSERT INTO admClientes (CIDCLIENTEPROVEEDOR, CCODIGOCLIENTE, CRAZONSOCIAL, CRFC, CTIPOCLIENTE, CESTATUS, CIDMONEDA, CIDMONEDA2) VALUES (9351,'PRV9351','PESOS 9351','PES010101AAA',3,1,1,1), (9352,'PRV9352','DOLARES 9352','DOL010101AAA',3,1,2,2)")
+        Try
+            Using frm As New FrmCmp01
+                frm.Show()
+                Dim codigo As TextBox = CType(Campo(frm, "TxtCodigo"), TextBox), tipo As TextBox = CType(Campo(frm, "txtTipo"), TextBox)
+                codigo.Text = "PRV9351"
+                Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
+                Assert.Equal("1.00", tipo.Text)
+                codigo.Text = "PRV9352"
+                Llama(frm, "TxtCodigo_LostFocus", frm, EventArgs.Empty)
+                Assert.Equal("", tipo.Text)
+                Assert.False(CType(Campo(frm, "grbDetalle"), GroupBox).Enabled)
+            End Using
+        Finally
+            Sql("DELETE FROM admClientes WHERE CIDCLIENTEPROVEEDOR IN (9351, 9352)")
+        End Try
+    End Sub
+
     Private Shared Sub BorraEmbarqueDePrueba()
         Sql("DELETE FROM mov_embarque WHERE folio=@p0", 9801)
         Sql("DELETE FROM doc_embarque WHERE Folio=@p0", 9801)

@@ -118,7 +118,6 @@ Partial Public Class FrmCmp01
 
             If dtSistema.AsEnumerable().ElementAtOrDefault(0)(6) = 1 Then
                 CReferencia.Visible = True
-                CReferencia.Visible = False
                 ultimaCol = CReferencia.Index
             Else
                 If dtSistema.AsEnumerable().ElementAtOrDefault(0)(6) = 1 Then

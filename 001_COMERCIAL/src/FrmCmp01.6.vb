@@ -63,6 +63,10 @@ Partial Public Class FrmCmp01
             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", Sistema.MENSAJE_LISTO)
             picMensajes.Focus()
             ICLSLlenaControl.BloqueaControl(Me, False)
+            If e.Error IsNot Nothing Then
+                MessageBox.Show(e.Error.Message)
+                Exit Sub
+            End If
             llenar()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

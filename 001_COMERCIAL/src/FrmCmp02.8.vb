@@ -72,7 +72,11 @@ Partial Public Class FrmCmp02
                 MsgBox("Las siguientes Materias primas no cuentan con precio de compra:" & vbCr & sMensajes)
             End If
 
-            OdbConnection.lDatosComp.OrderBy(Function(ClsCompMRP) ClsCompMRP.sCodPro_CompMRP)
+            Dim lOrdenada As List(Of ClsCompMRP) = OdbConnection.lDatosComp.OrderBy(Function(ClsCompMRP) ClsCompMRP.sCodPro_CompMRP).ToList()
+            OdbConnection.lDatosComp.Clear()
+            For Each DatosOrd As ClsCompMRP In lOrdenada
+                OdbConnection.lDatosComp.Add(DatosOrd)
+            Next
 
             ' The built lines remain in OdbConnection.lDatosComp after the form closes.
             Close()

@@ -72,6 +72,8 @@ Public Class FrmCng00
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            OdbConnection.CreaConnection(rutactual, OdbConnection.sTipoSistema)
         End Try
     End Sub
 
@@ -255,6 +257,7 @@ Public Class FrmCng00
             HabilitaDeshabilitaNodos(2)
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Proceso terminado... Puede continuar", 4)
         Catch ex As Exception
+            ICLSLlenaControl.BloqueaControl(Me, False)
             MessageBox.Show(ex.Message)
         End Try
     End Sub

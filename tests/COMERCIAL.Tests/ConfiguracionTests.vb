@@ -44,6 +44,44 @@ Public Class ConfiguracionTests
         Assert.Equal(New String() {"M85000", "M85001"}, Accesos(9))
     End Sub
 
+    ' Permisos (FrmCng00) desde el menú: la búsqueda F3 elige un usuario sin permisos (quedan marcadas Ayuda y Salir),
+    ' se abre otra vez y se cierra con Esc; Guardar deja sus opciones en tblaccesostks de la empresa, sin aviso.
+    <Fact>
+    Public Sub PermisosTrasCerrarLaBusquedaSinElegirSeGuardanEnLaEmpresa()
+        AbreEmpresaDemo()
+        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+        Sql("DELETE FROM tbl00001tk WHERE iduser = 9613")
+        Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, autoproces) VALUES (9613, 'PRUEBA', '', 'PERMISOS', 'prm9613', 1, 0, 0)" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF")
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of FrmCng00)("M80004", avisos,
+                Sub(frm)
+                    Using EligeEnBusqueda("9613", avisos)
+                        Llama(frm, "cmdF3Clientes_Click", frm.cmdF3Clientes, EventArgs.Empty)
+                    End Using
+                    Using esc As New Timer With {.Interval = 200}
+                        AddHandler esc.Tick, Sub()
+                                                 Dim f = Application.OpenForms.OfType(Of FrmGen002_Busquedas)().FirstOrDefault()
+                                                 If f IsNot Nothing AndAlso f.Visible Then esc.Stop() : Llama(f, "FrmGen002_Busquedas_KeyDown", f, New KeyEventArgs(Keys.Escape))
+                                             End Sub
+                        esc.Start()
+                        Llama(frm, "cmdF3Clientes_Click", frm.cmdF3Clientes, EventArgs.Empty)
+                    End Using
+                    Llama(frm, "tstGuardar_Click", frm.tstGuardar, EventArgs.Empty)
+                End Sub)
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+            Assert.Equal(New String() {"M90000", "M90001", "M90002", "M90003", "M99000"}, Accesos(9613))
+            Assert.Empty(avisos)
+        Finally
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+            Sql("DELETE FROM tblaccesostks WHERE iduser = 9613")
+            OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+            Sql("DELETE FROM tbl00001tk WHERE iduser = 9613")
+            OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ConfiguraMenuHabilitaSoloLasOpcionesPermitidas()
         AbreEmpresaDemo()

@@ -57,7 +57,7 @@ Partial Public Class FrmCos01
             txtCantidad.Focus()
             ' More than one top-level structure for the product opens the panel so the user can
             ' pick one. Otherwise the mold is taken from the structure flagged N_optimo=1.
-            If CDbl(ICLSdevuelveDts.DevuelveValor("count(idprodu01)", "estruc_producto EP inner join admProductos M5 on EP.idprodu01=M5.CIDPRODUCTO", "where CCODIGOPRODUCTO='" & txtCodigoP.Text.Replace("'", "''") & "' and padre='0'", "I")) > 1 Then
+            If CDbl(ICLSdevuelveDts.DevuelveValor("count(idprodu01)", If(sTipoSistema = "AdminPAQ", "estruc_producto EP inner join Mgw10005 M5 on EP.idprodu01=M5.Cidprodu01", "estruc_producto EP inner join admProductos M5 on EP.idprodu01=M5.CIDPRODUCTO"), "where " & If(sTipoSistema = "AdminPAQ", "Ccodigop01", "CCODIGOPRODUCTO") & "='" & txtCodigoP.Text.Replace("'", "''") & "' and padre='0'", "I")) > 1 Then
                 pnlEstructura.Location = New Point(84, 82)
                 pnlEstructura.Visible = True
                 pnlBuscaProd.Enabled = True
@@ -75,15 +75,15 @@ Partial Public Class FrmCos01
 
         dgvEstructura.Rows.Clear()
         For i As Integer = 0 To dtEstructura.Rows.Count - 1 Step 1
-            dgvEstructura.Rows.Add(dtEstructura(i)(0), dtEstructura(i)(1), dtEstructura(i)(2), dtEstructura(i)(3), dtEstructura(i)(4), My.Resources.Resources.nada, True, dtEstructura(i)(5))
+            dgvEstructura.Rows.Add(dtEstructura(i)(0), dtEstructura(i)(1), dtEstructura(i)(2), dtEstructura(i)(3), My.Resources.Resources.nada, False, dtEstructura(i)(4))
 
         Next
 
 
         ' This runs only after the count above exceeded 1, so row 0 is expected to exist. The
         ' first structure is preselected with a tick.
-        dgvEstructura(1, 0).Value = My.Resources.Resources.tick
-        dgvEstructura(6, 0).Value = True
+        dgvEstructura(4, 0).Value = My.Resources.Resources.tick
+        dgvEstructura(5, 0).Value = True
     End Sub
 
     Public Function llenarGrids() As Byte

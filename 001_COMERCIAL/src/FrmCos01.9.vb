@@ -59,9 +59,9 @@ Partial Public Class FrmCos01
                     existeProceso = (dtProc.Rows(L)(2).ToString.Trim = IClsFuncionesTK._listaProc(K).DcveProceso)
 
                     If existeProceso Then
-                        Dim dbHr1Prod As Double = IClsFuncionesTK._listaProc(indiceProc).Dprod_hr
+                        Dim dbHr1Prod As Double = IClsFuncionesTK._listaProc(K).Dprod_hr
 
-                        dbValorActProc = FormatNumber(txtCantidad.Text * 1 / IClsFuncionesTK._listaProc(indiceProc).Dprod_hr, txtDecimal.Text, TriState.True, TriState.False, TriState.False)
+                        dbValorActProc = FormatNumber(txtCantidad.Text * 1 / IClsFuncionesTK._listaProc(K).Dprod_hr, txtDecimal.Text, TriState.True, TriState.False, TriState.False)
 
                         If (dtProc.Rows(L)(7).ToString.Trim = 0) Then
                             Dim montoCosto As Double
@@ -122,7 +122,7 @@ Partial Public Class FrmCos01
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAfecta.Click
         Dim tipoMetodo As String
-        If txtCodigoP.Text <> "" And txtCostoProd.Text <> 0 Then
+        If txtCodigoP.Text <> "" AndAlso txtCostoProd.Text <> "" AndAlso txtCostoProd.Text <> 0 Then
             Dim codigoSql As String = txtCodigoP.Text.Replace("'", "''")
             If sTipoSistema = "AdminPAQ" Then
                 tipoMetodo = ICLSdevuelveDts.DevuelveValor("Cmetodoc01", "Mgw10005", "Where Ccodigop01='" & codigoSql & "'", "S").Trim

@@ -409,6 +409,30 @@ Public Class CostosTests
         End Using
     End Sub
 
+    ' Trabajo (Simulador): la luz del centro CC9744 queda en el proceso P9748 del inserto SE9748 (50 por
+    ' hora), tras el P9744 del producto (100 por hora) sin costo: Calcular 100 da 2 horas a 45, 90 sobre
+    ' los 620 directos, con la producción por hora del proceso que tiene el costo.
+    <Fact>
+    Public Sub SimuladorCuestaCadaProcesoConSuProduccionPorHora()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 = 9748")
+        SiembraEstructura()
+        SiembraProducto(9748, "SE9748", "INSERTO 9748")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, comp_mt, unidad, cantidad, proceso, n_optimo, lineas, rh, peso_u, peso_c, rango) VALUES ('E9744', 'SE9748', 'SE9748', 9748, 9744, 2, '1', 1, 'P9748', 1, 0, 0, 1, 1, 0), ('0', 'E9748', 'SE9748', 9748, 9744, 1, '1', 1, 'P9748', 1, 0, 0, 1, 1, 0)")
+        Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq, nivel_maq, ciclo, p_hora) VALUES (9748, 9744, 'MAQ9744', 1, 30, 50)")
+        Sql("UPDATE tbldetallecostostk SET idproceso = (SELECT id_pross FROM procesos WHERE clave = 'P9748'), idconcepto = (SELECT c.idconcepto FROM tblConcepGastosPrinovio c INNER JOIN procesos p ON c.idproceso = p.id_pross WHERE p.clave = 'P9748' AND c.codconcep = 'CC9744') WHERE idcosto IN (SELECT idcosto FROM tblcostosgraltk WHERE codcosto = 'LZ9744')")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
+            NuevoConProducto(frm, "PT9744")
+            frm.txtCantidad.Text = "100"
+            frm.TsbCalcular.PerformClick()
+            Assert.Equal(710.0, CDbl(frm.txtCostoProd.Text))
+        End Using
+        Sql("DELETE FROM estruc_producto WHERE idprodu01 = 9748; DELETE FROM admProductos WHERE CIDPRODUCTO = 9748")
+        BorraEstructura()
+        Assert.Empty(avisos)
+    End Sub
+
     ' Trabajo (Simulador, Costo Real por rango, desde el menú): de 9744E01 (60.5) a 9748E01 (30.25), con
     ' sus entradas ("…->OP"), dos componentes más con estructura y en su plan las dos materias primas,
     ' Calcular deja un libro con una hoja por orden; en la de 9748E01 la resina es 0.5 x 30.25 + 5 % (15.88,

@@ -49,14 +49,17 @@ Module Funciones_Globales
     ''' <summary>
     ''' Trims aCadena, pads it with spaces to aTamanio - 1 characters and adds a closing Chr(0). For
     ''' example, "AB" with 5 gives "AB", two spaces and Chr(0). aCadena is ByRef, so the caller's
-    ''' variable is replaced too. If the trimmed text is aTamanio characters or longer, lDif is
-    ''' below zero and Left raises an error.
+    ''' variable is replaced too. If the trimmed text is aTamanio characters or longer, it is cut
+    ''' to aTamanio - 1 characters first.
     ''' </summary>
     Public Function f_RellenaConBlancos(ByRef aCadena As String, ByRef aTamanio As Short) As String
         Dim lBlanco As String
         Dim lDif As Integer
 
         lBlanco = Space(aTamanio)
+        If Len(Trim(aCadena)) >= aTamanio Then
+            aCadena = Left(Trim(aCadena), aTamanio - 1)
+        End If
         lDif = aTamanio - Len(Trim(aCadena)) - 1
         aCadena = Trim(aCadena) & Left(lBlanco, lDif) & Chr(0)
         f_RellenaConBlancos = aCadena

@@ -248,10 +248,10 @@ Partial Public Class FrmAlm05
                             Dim dtsCompPMaq As DataTable
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 dtsCompPMaq = iclsDevuelveDts.DevuelveDTS("EP2.idprodu01,cnombrep01", "estruc_producto EP1 inner join estruc_producto EP2 on EP1.codigo=EP2.padre " &
-                                    "inner join planea_produccion PP on EP2.idprodu01=PP.idprodu01", "where EP1.idprodu01=" & idPadre & " and EP1.padre='0' and PP.seccion<3 AND ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)+" & sMobDepos & "='" & txtOrdProd.Text & "'").Tables(0)
+                                    "inner join planea_produccion PP on EP2.idprodu01=PP.idprodu01", "where EP1.idprodu01=" & idPadre & " and EP1.padre='0' and PP.seccion<3 AND ALLTRIM(STR(orden))+ALLTRIM(folio)+'->'+ALLTRIM(tipodoc)+" & sMobDepos & "='" & txtOrdProd.Text.Replace("'", "'+CHR(39)+'") & "'").Tables(0)
                             Else
                                 dtsCompPMaq = iclsDevuelveDts.DevuelveDTS("EP2.idprodu01,cnombrep01", "estruc_producto EP1 inner join estruc_producto EP2 on EP1.codigo=EP2.padre " &
-                                    "inner join planea_produccion PP on EP2.idprodu01=PP.idprodu01", "where EP1.idprodu01=" & idPadre & " and EP1.padre='0' and PP.seccion<3 AND RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+" & sMobDepos & "='" & txtOrdProd.Text & "'").Tables(0)
+                                    "inner join planea_produccion PP on EP2.idprodu01=PP.idprodu01", "where EP1.idprodu01=" & idPadre & " and EP1.padre='0' and PP.seccion<3 AND RTRIM(LTRIM(STR(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+" & sMobDepos & "='" & txtOrdProd.Text.Replace("'", "''") & "'").Tables(0)
                             End If
                             Dim sSinExistencia As String = Nothing
                             Dim sCompEnt As String

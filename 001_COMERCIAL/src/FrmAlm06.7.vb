@@ -127,11 +127,11 @@ Partial Public Class FrmAlm06
                                         iclsManttoTablas.operacion("update acumuladolotestk set  cunidades = cunidades-" & resta & " where lote='" & dts(a)(0) & "' and Cidprodu01=" & Cidprodu01)
                                         'c ***************************************
                                         'c *************METODO BARAJA*************
-                                        iclsManttoTablas.operacion("Update tblreservado set acumulado=acumulado-" & resta & " WHERE idplanea=" & DgvEntradas.Item(cIdRow.Index, i).Value)
+                                        iclsManttoTablas.operacion("Update tblreservado set acumulado=acumulado-" & resta & " WHERE idplanea=" & DgvEntradas.Item(cIdRow.Index, i).Value & " and lote='" & dts(a)(0) & "'")
                                         'c ***************************************
                                         cant = cant + CDbl(dts(a)(2))
                                     Next
-                                    Cantidad = CDbl(DgvEntradas.Item(cantiPla.Index, i).Value) - (CDbl(cunidades) + cant)
+                                    Cantidad = (CDbl(cunidades) + cant) - CDbl(DgvEntradas.Item(cantiPla.Index, i).Value)
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                         'c *************METODO BARAJA*************
                                         iclsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & Cantidad & ",Ufentrada=" & Fecha.ToString("{^yyyy/MM/dd}") & "WHERE Cidprodu01=" & Cidprodu01 & " and Lote='" & DgvEntradas.Item(ccodigog01.Index, i).Value & "'")

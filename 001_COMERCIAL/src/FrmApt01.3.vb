@@ -64,7 +64,7 @@ Partial Public Class FrmApt01
                     Exit Sub
                 End If
             Else
-                If iclsDevuelveDts.DevuelveValor("sum(producir)", "planea_produccion", "WHERE CASE WHEN (seriedoc='' or seriedoc=NULL) THEN LTRIM(RTRIM(str(orden,50)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(str(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+'_'+LTRIM(RTRIM(seriedoc)) END='" & txtOrdProd.Text.Replace("'", "''") & "'", "I") = "0" Then
+                If iclsDevuelveDts.DevuelveValor("sum(producir)", "planea_produccion", "WHERE CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN LTRIM(RTRIM(str(orden,50)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(str(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))+'_'+LTRIM(RTRIM(seriedoc)) END='" & txtOrdProd.Text.Replace("'", "''") & "'", "I") = "0" Then
                     iclsLlenaControl.Mensaje(LblInfo, PicMsg, "No se ha planeado ningún componente de la orden de producción", 20)
 
                     PicMsg.Focus()

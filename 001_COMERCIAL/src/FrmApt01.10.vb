@@ -51,12 +51,12 @@ Partial Public Class FrmApt01
                     End If
 
                 End If
-                ' More than pending needs ValidaUsuario to return above zero. Otherwise nothing is
-                ' saved and no message appears.
+                ' More than pending needs ValidaUsuario to return 4 (the password matches); on 2 it
+                ' shows its own message and nothing is saved.
                 If CDbl(txtCant.Text) > CDbl(txtCantRes.Text) Then
                     Dim cl As Byte
                     cl = ValidaUsuario(Trim(txtPwd.Text))
-                    If cl > 0 Then
+                    If cl = 4 Then
                         checarDatos()
                     End If
                 Else

@@ -108,7 +108,8 @@ Partial Public Class FrmApt01
                 If Mid(txtSerieIni.Text, i, 1) Like "#" Then
                     SerieIni = SerieIni & Mid(txtSerieIni.Text, i, 1)
                 Else
-                    ca = ca & Mid(txtSerieIni.Text, i, 1)
+                    ca = ca & SerieIni & Mid(txtSerieIni.Text, i, 1)
+                    SerieIni = ""
                 End If
             Next
             If SerieIni = "" Then SerieIni = "1"
@@ -118,7 +119,7 @@ Partial Public Class FrmApt01
                 Next
                 For Ren As Integer = 0 To dgvSeries.RowCount - 1
                     dgvSeries.Item(0, Ren).Value = ca & SerieIni
-                    SerieIni = CInt(SerieIni) + 1
+                    SerieIni = (CInt(SerieIni) + 1).ToString().PadLeft(SerieIni.Length, "0"c)
                 Next
                 ToolStrip1.Enabled = True
                 pnlGenMasi.Visible = True

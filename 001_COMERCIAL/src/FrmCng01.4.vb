@@ -279,6 +279,7 @@ Partial Public Class FrmCng01
 
             Next
         Catch ex As Exception
+            CreaConnection(rutactual, sTipoSistema)
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -58,11 +58,11 @@ Partial Public Class FrmCos10
                   "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden inner join mgw10005 M5 on PP.idprodu01=M5.CIDPRODU01 inner join tblfactorServ FS on PP.idprodu01=FS.idprodu01",
                   "where CONVERT(date,fecha,103) between '" + fecha1.ToString("yyyy/MM/dd") + "' and '" + fecha2.ToString("yyyy/MM/dd") + "' and PP.tipodoc='OP' and concep='OP' and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
                 Else
-                    dtsmovs = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
+                    dtsmovs = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
                  "planea_produccion PP inner join admDocumentos M8 on PP.orden=M8.CFOLIO inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO inner join tblfactorServ FS on PP.idprodu01=FS.idprodu01",
                  "where seccion between 3 and 6 and M8.cfecha between '" + fecha1.ToString("yyyyMMdd") + "' and '" + fecha2.ToString("yyyyMMdd") +
                  "' and M8.CIDDOCUMENTODE=2 and PP.tipodoc='P' and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
-                    dv = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
+                    dv = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
                  "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden inner join admproductos M5 on PP.idprodu01=M5.CIDPRODUCTO inner join tblfactorServ FS on PP.idprodu01=FS.idprodu01",
                  "where CONVERT(date,fecha,103) between '" + fecha1.ToString("yyyyMMdd") + "' and '" + fecha2.ToString("yyyyMMdd") + "' and PP.tipodoc='OP' and concep='OP' and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
 
@@ -83,9 +83,9 @@ Partial Public Class FrmCos10
                  "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01 inner join tblfactorServ FS on PP.idprodu01=FS.idprodu01",
                  "WHERE IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) in(" + foliosn + ") and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
                 Else
-                    dtsmovs = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
+                    dtsmovs = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,PP.idprodu01,factor,idservicio",
                  "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO inner join tblfactorServ FS on PP.idprodu01=FS.idprodu01",
-                 "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" + foliosn + ") and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
+                 "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" + foliosn + ") and FS.idservicio in(" + servicios + ") order by idservicio,orden").Tables(0)
                 End If
 
             End If

@@ -75,14 +75,14 @@ Public Partial Class FrmGen10
                 GCampo2 = "CRAZONSO01"
                 GCampo3 = "CIDCLIEN01"
                 Gtabla = "mgw10002"
-                GCondicion = "WHERE CTIPOCLI01 = 1 OR CTIPOCLI01 = 2 AND"
+                GCondicion = "WHERE (CTIPOCLI01 = 1 OR CTIPOCLI01 = 2) AND"
 
             Else
                 GCampo1 = "CCODIGOCLIENTE"
                 GCampo2 = "CRAZONSOCIAL"
                 GCampo3 = "CIDCLIENTEPROVEEDOR"
                 Gtabla = "admClientes"
-                GCondicion = "WHERE CTIPOCLIENTE=1 OR CTIPOCLIENTE=2 AND"
+                GCondicion = "WHERE (CTIPOCLIENTE=1 OR CTIPOCLIENTE=2) AND"
             End If
             ICLSConfiguraControl.BuscaF3(Me.txtCCliente, 0, 0, Nothing)
             txtCCliente.Text = Trim(FrmGen002_Busquedas.GCodigo)

@@ -58,13 +58,16 @@ Partial Public Class FRMPLN05
         Dim suma As Integer = contador
         For Each hijo In hijos
             If hijo.padres.Contains(codigoPadre) Then
-                suma += 1
                 Dim cidmovim01Agrupado As Decimal = Nothing
                 For y = 0 To cidocum01.Count - 1
                     If hijo.cidmovim01.Contains(cidocum01(y)) Then
                         cidmovim01Agrupado = cidocum01(y)
                     End If
                 Next
+                If Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado) < 0 Then
+                    Continue For
+                End If
+                suma += 1
                 hijo.codigoEstructura = hijo.codigoP(Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado))
                 codigoHijos.Add(hijo.codigoEstructura)
             End If

@@ -70,7 +70,7 @@ Partial Public Class FrmCos01
 
     Private Sub llenaGridEstructura()
         Dim dtEstructura = ICLSdevuelveDts.DevuelveDTS("cve_molde,MO.nombre,clave,PR.nombre,MO.id_molde", _
-                "estruc_producto EP inner join moldes MO  on EP.id_molde=MO.id_molde inner join procesos PR on trim(EP.proceso)=trim(PR.clave) inner join admProductos PO on EP.idprodu01=PO.CIDPRODUCTO", "where CCODIGOPRODUCTO='" & txtCodigoP.Text.Replace("'", "''") & "' and padre='0'").Tables(0)
+                "estruc_producto EP inner join moldes MO  on EP.id_molde=MO.id_molde inner join procesos PR on trim(EP.proceso)=trim(PR.clave) inner join " & If(sTipoSistema = "AdminPAQ", "Mgw10005 PO on EP.idprodu01=PO.Cidprodu01", "admProductos PO on EP.idprodu01=PO.CIDPRODUCTO"), "where " & If(sTipoSistema = "AdminPAQ", "Ccodigop01", "CCODIGOPRODUCTO") & "='" & txtCodigoP.Text.Replace("'", "''") & "' and padre='0'").Tables(0)
 
 
         dgvEstructura.Rows.Clear()

@@ -244,15 +244,15 @@ Partial Public Class FrmCos01
     End Sub
 
     ''' <summary>
-    ''' Marks the clicked row with a tick in column 0 and "1" in column 5. Every row but the last is
+    ''' Marks the clicked row with a tick in column 4 and "1" in column 5. Every row but the last is
     ''' reset to blank and "0".
     ''' </summary>
     Private Sub dgvEstructura_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEstructura.CellClick
         For x = 0 To dgvEstructura.Rows.Count - 2
-            dgvEstructura.Item(0, x).Value = My.Resources.nada
+            dgvEstructura.Item(4, x).Value = My.Resources.nada
             dgvEstructura.Item(5, x).Value = "0"
         Next
-        dgvEstructura.Item(0, e.RowIndex).Value = My.Resources.tick
+        dgvEstructura.Item(4, e.RowIndex).Value = My.Resources.tick
         dgvEstructura.Item(5, e.RowIndex).Value = "1"
 
     End Sub
@@ -261,9 +261,9 @@ Partial Public Class FrmCos01
         pnlEstructura.Visible = 0
         pnlBuscaProd.Enabled = 1
 
-        ' The structure id comes from column 4 of the current row. Closing the panel hands control
+        ' The structure id comes from column 6 of the current row. Closing the panel hands control
         ' back to the product search.
-        iIdMolde = dgvEstructura.Item(4, dgvEstructura.CurrentRow.Index).Value
+        iIdMolde = dgvEstructura.Item(6, dgvEstructura.CurrentRow.Index).Value
     End Sub
 
 

@@ -223,7 +223,7 @@ Partial Public Class FrmCos08
             ' The folio text ("9081A->OP") starts with the order number.
             ordenini = CStr(Val(ClsFuncionesTK.NumeroDeOrden(ordenini)))
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                cmbFolioFin.DataSource = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & ordenini & " AND padre='0' and ent_prod>0", IBase.cGeneral.eTipoQuery.Tabla).Tables(0)
+                cmbFolioFin.DataSource = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & ordenini & " AND padre='0' and ent_prod>0", IBase.cGeneral.eTipoQuery.Tabla).Tables(0)
             Else
                 cmbFolioFin.DataSource = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio", "planea_produccion", "WHERE seccion=1 AND orden>=" & ordenini & " AND padre='0' and ent_prod>0", IBase.cGeneral.eTipoQuery.Tabla).Tables(0)
             End If

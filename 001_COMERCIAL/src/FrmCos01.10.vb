@@ -32,7 +32,8 @@ Partial Public Class FrmCos01
             dtvPlanea.Nodes.Clear()
 
             Dim codigoP As String = Nothing
-            Dim font = New System.Drawing.Font(dtvPlanea.DefaultCellStyle.Font, FontStyle.Bold)
+            If fontNegritaHijo Is Nothing Then fontNegritaHijo = New System.Drawing.Font(dtvPlanea.DefaultCellStyle.Font, FontStyle.Bold)
+            Dim font = fontNegritaHijo
             ' iTotalNodos counts every node added, headings included. Only this method resets it;
             ' recursiveHijo keeps adding to it.
             iTotalNodos = 0

@@ -159,8 +159,8 @@ Partial Public Class FrmAmp01
     End Sub
 
     ''' <summary>
-    ''' Removes earlier lstCapas entries for a product and order. The order matches only when the
-    ''' argument is already upper case, because only the stored value goes through UCase.
+    ''' Removes earlier lstCapas entries for a product and order. The stored order and the
+    ''' argument both go through UCase before they are compared.
     ''' </summary>
     Private Sub buscaCapa(ByVal scodigoP As String, ByVal sOrdProd1 As String, Optional sSerie As String = "LP")
         Dim ipsocaja As Integer
@@ -171,7 +171,7 @@ Partial Public Class FrmAmp01
             For i As Integer = 0 To lstCapas.Count - 1
                 Dim bandera As Boolean = False
                 For j As Integer = 0 To lstCapas.Count - 1
-                    If (lstCapas.Item(j).sCodigoP = scodigoP.Trim And UCase(lstCapas.Item(j).sOrdProd) = sOrdProd1) Then
+                    If (lstCapas.Item(j).sCodigoP = scodigoP.Trim And UCase(lstCapas.Item(j).sOrdProd) = UCase(sOrdProd1)) Then
                         ipsocaja = j
                         bandera = True
                         Exit For
@@ -188,7 +188,7 @@ Partial Public Class FrmAmp01
                 If dgvSeries.Item(6, i).Value = "1" Then
                     Dim bandera As Boolean = False
                     For j As Integer = 0 To lstCapas.Count - 1
-                        If (lstCapas.Item(j).sCodigoP = scodigoP.Trim And UCase(lstCapas.Item(j).sOrdProd) = sOrdProd1) Then
+                        If (lstCapas.Item(j).sCodigoP = scodigoP.Trim And UCase(lstCapas.Item(j).sOrdProd) = UCase(sOrdProd1)) Then
                             ipsocaja = j
                             bandera = True
                         End If

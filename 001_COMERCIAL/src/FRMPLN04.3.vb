@@ -88,6 +88,7 @@ Partial Public Class FRMPLN04
                         Call GuardaAgrupacion(Str(iCLSDocumento.lFolio))
                     Else
                         ExError = iCLSDocumento.getMessage
+                        If ExError = "" Then ExError = "Ocurrió un error al grabar los nuevos movimientos."
                     End If
                 End If
 

@@ -244,7 +244,7 @@ Partial Public Class ClsFuncionesSDK
                                         Else
                                         End If
                                     Else
-                                        If iclsDevuelveDts.DevuelveValor("pp.seccion", "planea_produccion pp INNER JOIN admProductos p ON pp.idprodu01 = p.cidproducto ", "WHERE CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & TextoSql(prodProp) & "' and p.ccodigoproducto ='" & TextoSql(codProd) & "'", "I") > 2 Then
+                                        If iclsDevuelveDts.DevuelveValor("pp.seccion", "planea_produccion pp INNER JOIN admProductos p ON pp.idprodu01 = p.cidproducto ", "WHERE CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & TextoSql(prodProp) & "' and p.ccodigoproducto ='" & TextoSql(codProd) & "'", "I") > 2 Then
                                             Dim rasn As Double = 0
                                             For Each cap As OdbConnection.clsCapas In OdbConnection.lstCapas
                                                 If tipoCon = "4" Then

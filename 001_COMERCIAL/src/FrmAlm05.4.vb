@@ -44,7 +44,7 @@ Partial Public Class FrmAlm05
 
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                     ' Same key and filters as the AdminPAQ branch, written in SQL Server syntax.
-                    dtOrdProd = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (PP.seriedoc='' or PP.seriedoc=NULL) THEN LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+LTRIM(RTRIM(seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
+                    dtOrdProd = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (PP.seriedoc='' or PP.seriedoc IS NULL) THEN LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+LTRIM(RTRIM(seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
                                                        "Planea_Produccion PP " &
                                                        "INNER JOIN admDocumentos ON (PP.orden =admDocumentos.CFOLIO and PP.seriedoc=admDocumentos.CSERIEDOCUMENTO) " &
                                                        "INNER JOIN seguimiento ON (PP.orden = seguimiento.cfolio and PP.tipodoc=seguimiento.tipodoc and PP.seriedoc=seguimiento.serie and cast(SUBSTRING(pp.folio,2,2)as int)=seguimiento.partida)",
@@ -60,7 +60,7 @@ Partial Public Class FrmAlm05
                                                        "WHERE padre='0' AND PP.serie=1 AND Cancel_vir=.F. and mgw10008.cidconce01 =" & sIdConcep & " AND mgw10008.ccancelado =0 AND mgw10008.cunidade01 > 0 and PP.tipodoc='P' and bcierrecos=.F.  and PP.tipodoc='P' order by PP.orden,PP.folio,PP.tipodoc",
                                                         19).Tables(0)
                 Else
-                    dtOrdProd = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN(PP.seriedoc='' or PP.seriedoc=NULL) THEN LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(PP.tipodoc))+'_'+LTRIM(RTRIM(PP.seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
+                    dtOrdProd = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN(PP.seriedoc='' or PP.seriedoc IS NULL) THEN LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(PP.tipodoc))+'_'+LTRIM(RTRIM(PP.seriedoc)) END as codigo,cnombrep01 descripcion,ident identificador,PP.orden,PP.folio,PP.tipodoc",
                                                        "Planea_Produccion PP " &
                                                        "INNER JOIN admDocumentos ON (PP.orden =admDocumentos.CFOLIO and pp.SERIEDOC=admDocumentos.CSERIEDOCUMENTO) " &
                                                        "INNER JOIN seguimiento ON (PP.orden = seguimiento.cfolio and PP.tipodoc=seguimiento.tipodoc and pp.SERIEDOC=seguimiento.SERIE and cast(SUBSTRING(pp.folio,2,2)as int)=seguimiento.partida)",
@@ -78,7 +78,7 @@ Partial Public Class FrmAlm05
                                                    "INNER JOIN seguimiento s on pp.orden = s.cfolio and pp.SERIEDOC = s.SERIE and pp.tipodoc = s.tipodoc",
                                                    "WHERE pp.seccion=1 and pp.tipodoc='OP' and pp.padre='0' AND pp.serie=1 AND pp.Cancel_vir=.F. and pp.bcierrecos=.F. and s.estado >=21 group by PP.orden,PP.folio,PP.tipodoc,pp.cnombrep01,pp.ident, PP.seriedoc", 0).Tables(0)
                 Else
-                    dtPedidos = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc))+'_'+LTRIM(RTRIM(pp.seriedoc)) END as codigo,pp.cnombrep01 descripcion,pp.ident identificador,PP.orden,PP.folio,PP.tipodoc",
+                    dtPedidos = iclsDevuelveDts.DevuelveDTS("DISTINCT CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)))+LTRIM(RTRIM(pp.folio))+'->'+LTRIM(RTRIM(pp.tipodoc))+'_'+LTRIM(RTRIM(pp.seriedoc)) END as codigo,pp.cnombrep01 descripcion,pp.ident identificador,PP.orden,PP.folio,PP.tipodoc",
                     "Planea_Produccion pp " &
                     "INNER JOIN seguimiento s on pp.orden = s.cfolio and pp.SERIEDOC = s.SERIE and pp.tipodoc = s.tipodoc",
                     "WHERE pp.seccion=1 and pp.tipodoc='OP' and pp.padre='0' AND pp.serie=1 AND pp.Cancel_vir=0 and pp.bcierrecos=0 and s.estado >=21 group by PP.orden,PP.folio,PP.tipodoc,pp.cnombrep01,pp.ident, PP.seriedoc", 4).Tables(0)

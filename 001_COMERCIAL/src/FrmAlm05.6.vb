@@ -34,7 +34,7 @@ Partial Public Class FrmAlm05
                 ' txtOrdProd.
                 contador = CInt(iclsDevuelveDts.DevuelveValor("count(PT.cnombrep01)", "planea_produccion PP INNER JOIN mgw10005 PT ON PP.idprodu01=PT.cidprodu01", "WHERE IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) = '" & Replace(txtOrdProd.Text, "'", "''") & "' AND PT.ccontrol01 in (17,9,4,3)", "I"))
             Else
-                contador = CInt(iclsDevuelveDts.DevuelveValor("count(PT.CNOMBREPRODUCTO)", "planea_produccion PP INNER JOIN admProductos PT on PP.idprodu01=PT.CIDPRODUCTO", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & Replace(txtOrdProd.Text, "'", "''") & "' and CCONTROLEXISTENCIA in(17,9,4,3)", "I"))
+                contador = CInt(iclsDevuelveDts.DevuelveValor("count(PT.CNOMBREPRODUCTO)", "planea_produccion PP INNER JOIN admProductos PT on PP.idprodu01=PT.CIDPRODUCTO", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & Replace(txtOrdProd.Text, "'", "''") & "' and CCONTROLEXISTENCIA in(17,9,4,3)", "I"))
 
             End If
             'Si existe un lote en la tabla se manda mensaje y se sale

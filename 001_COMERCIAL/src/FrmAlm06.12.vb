@@ -40,7 +40,7 @@ Partial Public Class FrmAlm06
                                                    "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01",
                                                    "where BETWEEN(orden," & folio & "," & folio2 & ") and idprodu01 in(" & scodigoP & ") order by orden").Tables(0)
             Else
-                TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                          "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                          "where orden between " & folio & " and " & folio2 & " and idprodu01 in(" & scodigoP & ") order by orden").Tables(0)
             End If
@@ -55,10 +55,10 @@ Partial Public Class FrmAlm06
                                                              "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden inner join mgw10005 M5 on PP.idprodu01=M5.CIDPRODU01",
                                                              "where CONVERT(date,fecha,103) between '" & dtpFechaI.Value.ToString("yyyy/MM/dd") & "' and '" & dtpFechaF.Value.ToString("yyyy/MM/dd") & "' and PP.tipodoc='OP' and concep='OP' and idprodu01 in(" & scodigoP & ") order by orden").Tables(0))
             Else
-                TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                          "planea_produccion PP inner join admDocumentos M8 on PP.orden=M8.CFOLIO inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                          "where seccion between 3 and 6 and M8.cfecha between '" & dtpFechaI.Value.ToString("yyyy/MM/dd") & "' and '" & dtpFechaF.Value.ToString("yyyy/MM/dd") & "' and M8.CIDDOCUMENTODE=2 and PP.tipodoc='P' and idprodu01 in(" & scodigoP & ") order by orden").Tables(0)
-                TABLAEXIST.Merge(iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                TABLAEXIST.Merge(iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                              "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden inner join admproductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                              "where CONVERT(date,fecha,103) between '" & dtpFechaI.Value.ToString("yyyy/MM/dd") & "' and '" & dtpFechaF.Value.ToString("yyyy/MM/dd") & "' and PP.tipodoc='OP' and concep='OP' and idprodu01 in(" & scodigoP & ") order by orden").Tables(0))
             End If
@@ -76,9 +76,9 @@ Partial Public Class FrmAlm06
                                                          "planea_produccion PP INNER JOIN mgw10005 M5 ON PP.idprodu01=M5.cidprodu01",
                                                          "WHERE IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) in(" & IN_ord & ") and idprodu01 in(" & scodigoP & ") order by orden").Tables(6)
             Else
-                TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                TABLAEXIST = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                       "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
-                                                      "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" & IN_ord & ") and idprodu01 in(" & scodigoP & ") order by orden").Tables(0)
+                                                      "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" & IN_ord & ") and idprodu01 in(" & scodigoP & ") order by orden").Tables(0)
             End If
         End If
         ' First pass: every order gets its own copy of each layer row with positive units, still

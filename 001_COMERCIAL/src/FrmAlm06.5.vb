@@ -73,7 +73,7 @@ Partial Public Class FrmAlm06
                                                                    "where BETWEEN(orden," & folInicio & "," & folFin & ") and idprodu01 in(" & allDocumentos & ")" _
                                                                    & " order by orden", 0).Tables(0)
                         Else
-                            dtsDatos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                            dtsDatos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                                    "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                                    "where orden between " & folInicio & " and " & folFin & " and idprodu01 in(" & allDocumentos & ")" _
                                                                    & " order by orden", 0).Tables(0)
@@ -94,11 +94,11 @@ Partial Public Class FrmAlm06
                                                                     "where CONVERT(date,fecha,103) between '" & fechaInicio.ToString("yyyy/MM/dd") & "' and '" & fechafin.ToString("yyyy/MM/dd") & "' and PP.tipodoc='OP' and concep='OP' and idprodu01 in(" & allDocumentos & ")" _
                                                                     & " order by orden", 0).Tables(0)
                         Else
-                            dtsDatos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                            dtsDatos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                                    "planea_produccion PP inner join admDocumentos M8 on PP.orden=M8.CFOLIO inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                                    "where seccion between 3 and 6 and M8.cfecha between '" & fechaInicio.ToString("yyyy/MM/dd") & "' and '" & fechafin.ToString("yyyy/MM/dd") & "' and M8.CIDDOCUMENTODE=2" _
                                                                    & " and PP.tipodoc='P' and idprodu01 in(" & allDocumentos & ") order by orden", 0).Tables(0)
-                            dtsDatos2 = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                            dtsDatos2 = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                                 "transacciodocto TD inner join planea_produccion PP on TD.folio=PP.orden inner join admproductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
                                                                 "where CONVERT(date,fecha,103) between '" & fechaInicio.ToString("yyyy/MM/dd") & "' and '" & fechafin.ToString("yyyy/MM/dd") & "' and PP.tipodoc='OP' and concep='OP' and idprodu01 in(" & allDocumentos & "" _
                                                                 & ") order by orden", 0).Tables(0)
@@ -123,9 +123,9 @@ Partial Public Class FrmAlm06
                                                                "WHERE IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) in(" & ordenCadena & ")" _
                                                                & " and idprodu01 in(" & allDocumentos & ") order by orden", 0).Tables(0)
                         Else
-                            dtsDatos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(Rtrim(tipodoc)+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
+                            dtsDatos = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(Rtrim(tipodoc)+'_'+seriedoc)) END ordprod,M5.CCODIGOPRODUCTO ccodigop01,CNOMBREPRODUCTO cnombrep01,ident,idprodu01",
                                                                    "planea_produccion PP inner join admProductos M5 on PP.idprodu01=M5.CIDPRODUCTO",
-                                                                   "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" & ordenCadena & ")" _
+                                                                   "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END in(" & ordenCadena & ")" _
                                                                    & " and idprodu01 in(" & allDocumentos & ") order by orden", 0).Tables(0)
                         End If
                     End If

@@ -23,11 +23,11 @@ Partial Public Class FrmAlm06
                         Else
                             elfolio = iclsDevuelveDts.DevuelveValor("admProductos.CCODIGOPRODUCTO", "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO" _
                                                                     , "where codigo=(select padre from planea_produccion PP where " _
-                                                                    + "CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) " _
+                                                                    + "CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(tipodoc)) " _
                                                                     + "ELSE RTRIM(LTRIM(STR(orden)+PP.folio))+'->'+RTRIM(LTRIM(RTRIM(tipodoc)+'_'+seriedoc)) END " _
                                                                     + "= '" & dgvDistribucion.Item(cpadre.Index, i).Value.ToString().Trim & "' " _
                                                                     + "and idprodu01=" & dgvDistribucion.Item(cIdProdu01.Index, i).Value.ToString().Trim _
-                                                                    + ") and CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) " _
+                                                                    + ") and CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) " _
                                                                     + "ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(RTRIM(tipodoc)+'_'+seriedoc)) END = '" & dgvDistribucion.Item(corden.Index, i).Value.ToString().Trim & "'", "S").Trim
 
                             'c *************METODO BARAJA*************

@@ -23,19 +23,19 @@ Partial Public Class FrmAlm07
                 ' "_" and seriedoc when a series exists. For example, orden 12, folio "A5",
                 ' tipodoc "OP" and seriedoc "X" give "12A5->OP_X". With an empty series the key is
                 ' "12A5->OP". The GROUP BY returns each folio once.
-                dtFolios = iclsDevuelveDts.DevuelveDTS("CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN " +
+                dtFolios = iclsDevuelveDts.DevuelveDTS("CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN " +
                     "RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) " +
                     "ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio",
                     "planea_produccion pp inner join mgw10005 m5 on pp.idprodu01=m5.cidprodu01",
                     "where IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) in(select IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) from planea_produccion pp where pp.ident in(" + idents + ")) and pp.seccion between 3 and 6 group by pp.SERIEDOC, pp.orden,pp.folio,pp.tipodoc").Tables(0)
             Else
-                dtFolios = iclsDevuelveDts.DevuelveDTS("CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN " +
+                dtFolios = iclsDevuelveDts.DevuelveDTS("CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN " +
                     "RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) " +
                     "ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio",
                    "planea_produccion pp inner join admProductos m5 on pp.idprodu01=m5.CIDPRODUCTO",
-                   "where CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN " +
+                   "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN " +
                     "RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) " +
-                    "ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END in(select CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN " +
+                    "ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END in(select CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN " +
                     "RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) " +
                     "ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END from planea_produccion pp where pp.ident in(" + idents + ")) " +
                     "and pp.seccion between 3 and 6 " +

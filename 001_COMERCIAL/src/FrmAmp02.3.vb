@@ -149,7 +149,7 @@ Partial Public Class FrmAmp02
 
                 ' This branch also requires seg.PARTIDA to equal the integer in folio characters
                 ' 2–3, and it keeps only rows with bcierrecos=0.
-                iTablaOp = ICLSDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(PP.orden)))+RTRIM(LTRIM(PP.folio))+'->'+PP.tipodoc ELSE RTRIM(LTRIM(STR(PP.orden)))+RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc+'_'+PP.seriedoc)) END  AS Codigo,RTRIM(LTRIM(M5.CCODIGOPRODUCTO))+'-->'+RTRIM(LTRIM(M5.CNOMBREPRODUCTO)) AS Descripcion,PP.cnombrep01 AS Identificador",
+                iTablaOp = ICLSDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(PP.orden)))+RTRIM(LTRIM(PP.folio))+'->'+PP.tipodoc ELSE RTRIM(LTRIM(STR(PP.orden)))+RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc+'_'+PP.seriedoc)) END  AS Codigo,RTRIM(LTRIM(M5.CCODIGOPRODUCTO))+'-->'+RTRIM(LTRIM(M5.CNOMBREPRODUCTO)) AS Descripcion,PP.cnombrep01 AS Identificador",
                                             "seguimiento Seg INNER JOIN planea_produccion PP ON (Seg.cfolio = PP.orden and pp.tipodoc=seg.tipodoc and pp.seriedoc=seg.serie and  CAST(substring(pp.folio,2,2) as int)=seg.PARTIDA) INNER JOIN admproductos M5 ON PP.idprodu01 = M5.cidproducto",
                                             "WHERE (Seg.ESTADO = 21 OR Seg.ESTADO = 22) AND (PP.PADRE IS NULL OR PP.PADRE='0') and bcierrecos=0 " &
                                             "ORDER BY orden, folio", 0).Tables(0)

@@ -22,7 +22,7 @@ Partial Public Class FrmAmp02
                                           0)
 
             Else
-                dsProductos = ICLSDevuelveDts.DevuelveDTS(" CASE WHEN seriedoc='' or seriedoc=NULL THEN RTRIM(LTRIM(STR(PP.orden))) + RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc)) ELSE RTRIM(LTRIM(STR(PP.orden))) + RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc+'_'+PP.seriedoc)) END AS Codigo,RTRIM(LTRIM(M5.CCODIGOPRODUCTO))+' --> '+RTRIM(LTRIM(M5.CNOMBREPRODUCTO)) AS Descripcion,PP.cnombrep01 AS Identificador, PP.orden, PP.folio, PP.seccion",
+                dsProductos = ICLSDevuelveDts.DevuelveDTS(" CASE WHEN seriedoc='' or seriedoc IS NULL THEN RTRIM(LTRIM(STR(PP.orden))) + RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc)) ELSE RTRIM(LTRIM(STR(PP.orden))) + RTRIM(LTRIM(PP.folio+'->'+PP.tipodoc+'_'+PP.seriedoc)) END AS Codigo,RTRIM(LTRIM(M5.CCODIGOPRODUCTO))+' --> '+RTRIM(LTRIM(M5.CNOMBREPRODUCTO)) AS Descripcion,PP.cnombrep01 AS Identificador, PP.orden, PP.folio, PP.seccion",
                           "seguimiento Seg INNER JOIN planea_produccion PP ON (Seg.cfolio=PP.orden and Seg.tipodoc=PP.tipodoc and Seg.serie=PP.seriedoc) INNER JOIN admProductos M5 ON PP.idprodu01=M5.CIDPRODUCTO",
                            " WHERE (Seg.ESTADO = 21 OR Seg.ESTADO = 22) AND ((PP.PADRE<>'' or PP.padre <> NULL) OR PP.PADRE='0') ORDER BY orden, folio")
 
@@ -200,7 +200,7 @@ Partial Public Class FrmAmp02
                 Else
                     dtMontomaq = ICLSDevuelveDts.DevuelveDTS("proceso,CCODIGOPRODUCTO,CNOMBREPRODUCTO,CNOMBREUNIDAD,cantidad,reservado,idprodu01",
                         "planea_produccion inner join admProductos on planea_produccion.idprodu01=admProductos.CIDPRODUCTO inner join admUnidadesMedidaPeso on planea_produccion.unidad=admUnidadesMedidaPeso.CIDUNIDAD",
-                                "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END = '" & txtCProduccion.Text.Replace("'", "''") & "'").Tables(0)
+                                "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END = '" & txtCProduccion.Text.Replace("'", "''") & "'").Tables(0)
                 End If
 
 

@@ -28,7 +28,7 @@ Partial Public Class FrmAmp06
                 ' and seccion from 3 to 6. The range compares orden joined with the second and
                 ' third characters of folio as an integer, against the typed bounds with the
                 ' prefix removed.
-                dtConsolidado = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ordp,M05.CCODIGOPRODUCTO,CNOMBREPRODUCTO,UM.CABREVIATURA,cantidad - salida_act cant,serie,ident",
+                dtConsolidado = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ordp,M05.CCODIGOPRODUCTO,CNOMBREPRODUCTO,UM.CABREVIATURA,cantidad - salida_act cant,serie,ident",
                                                             "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admUnidadesMedidaPeso UM on M05.CIDUNIDADBASE=UM.CIDUNIDAD ",
                                                             "where (cantidad - salida_act) > 0 and seccion>=3 and seccion<=6 and " &
                                                             "CONVERT(int, STR(orden)+SUBSTRING(folio,2,2))>=" & CInt(CantidadDesde) & "and CONVERT(int, STR(orden)+SUBSTRING(folio,2,2))<=" & CInt(CantidadHasta) &

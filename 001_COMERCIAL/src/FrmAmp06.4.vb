@@ -14,7 +14,7 @@ Partial Public Class FrmAmp06
             For i As Integer = 0 To dgvConsolidadoExplosion.Rows.Count - 1
                 If dgvConsolidadoExplosion.Item(2, i).Value = ">>" Then
                     concepto = dgvConsolidadoExplosion.Item(3, i).Value
-                    disparador = iclsDevuelveDts.DevuelveValor("CCODIGOPRODUCTO", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO", "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END = '" & concepto & "' and padre='0'", "S")
+                    disparador = iclsDevuelveDts.DevuelveValor("CCODIGOPRODUCTO", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO", "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END = '" & concepto & "' and padre='0'", "S")
                 Else
                     If dgvConsolidadoExplosion.Item(11, i).Value > 0 Then
                         DgvEntradas.Rows.Add(dgvConsolidadoExplosion.Item(4, i).Value, dgvConsolidadoExplosion.Item(5, i).Value, dgvConsolidadoExplosion.Item(10, i).Value, "", concepto, disparador, dgvConsolidadoExplosion.Item(6, i).Value, cmbAlmacenes.SelectedValue, dgvConsolidadoExplosion.Rows(i).Cells(cIdent.Index).Value, "N/A", dgvConsolidadoExplosion.Rows(i).Cells(cSerie.Index).Value, "", "")

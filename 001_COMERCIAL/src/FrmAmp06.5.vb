@@ -7,7 +7,7 @@ Partial Public Class FrmAmp06
         Try
             ' Codigo has the form orden+folio->tipodoc, with _seriedoc added when a series is set.
             ' Only rows with padre='0' are listed.
-            Dim dts As DataTable = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END Codigo,CNOMBREPRODUCTO Descripcion,ident Identificador", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admUnidadesMedidaPeso UM on M05.CIDUNIDADBASE=UM.CIDUNIDAD", "where padre='0'order by orden,folio,tipodoc").Tables(0)
+            Dim dts As DataTable = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END Codigo,CNOMBREPRODUCTO Descripcion,ident Identificador", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admUnidadesMedidaPeso UM on M05.CIDUNIDADBASE=UM.CIDUNIDAD", "where padre='0'order by orden,folio,tipodoc").Tables(0)
             ICLSConfiguraControl.BuscaF3(txtDesde, 2, 1, dts)
             ' Both boxes get the chosen code, so one pick alone gives a range of a single order.
             txtDesde.Text = FrmGen002_Busquedas.GCodigo
@@ -42,7 +42,7 @@ Partial Public Class FrmAmp06
                     Exit Sub
                 End If
                 ' Only orders at or after the start folio are offered as the end of the range.
-                Dim dts As DataTable = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END codigo,CNOMBREPRODUCTO Descripcion,ident Identificador", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admUnidadesMedidaPeso UM on M05.CIDUNIDADBASE=UM.CIDUNIDAD", "where padre='0' and CONVERT(int, STR(orden)+SUBSTRING(folio,2,2)) >=" & folioDesde.ToString(Globalization.CultureInfo.InvariantCulture) & " order by orden,folio,tipodoc").Tables(0)
+                Dim dts As DataTable = iclsDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END codigo,CNOMBREPRODUCTO Descripcion,ident Identificador", "planea_produccion PP inner join admProductos M05 on PP.idprodu01=M05.CIDPRODUCTO inner join admUnidadesMedidaPeso UM on M05.CIDUNIDADBASE=UM.CIDUNIDAD", "where padre='0' and CONVERT(int, STR(orden)+SUBSTRING(folio,2,2)) >=" & folioDesde.ToString(Globalization.CultureInfo.InvariantCulture) & " order by orden,folio,tipodoc").Tables(0)
                 ICLSConfiguraControl.BuscaF3(txtDesde, 1, 3, dts)
                 txtHasta.Text = FrmGen002_Busquedas.GCodigo
             End If

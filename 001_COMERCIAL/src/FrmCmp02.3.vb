@@ -27,7 +27,7 @@ Partial Public Class FrmCmp02
                 ' series "B". Characters 2–3 of folio are cast to int to match
                 ' seguimiento.partida, so a folio whose characters there are not numeric makes the
                 ' query fail and the load stops in the Catch.
-                CmbOrdProdIni.DataSource = ICLSdevuelveDTS.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN LTRIM(RTRIM(str(orden,50)+folio+'->'+planea_produccion.tipodoc)) ELSE LTRIM(RTRIM(str(orden,50)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)) END orden,ident",
+                CmbOrdProdIni.DataSource = ICLSdevuelveDTS.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN LTRIM(RTRIM(str(orden,50)+folio+'->'+planea_produccion.tipodoc)) ELSE LTRIM(RTRIM(str(orden,50)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)) END orden,ident",
                                                                "planea_produccion inner join seguimiento on (planea_produccion.orden=seguimiento.cfolio and planea_produccion.tipodoc=seguimiento.tipodoc and planea_produccion.SERIEDOC=seguimiento.SERIE and CAST(SUBSTRING(planea_produccion.folio,2,2) as int)=seguimiento.partida )",
                                                                "where seguimiento.estado>=21 and bcierrecos=0 and padre='0' order by orden,folio,planea_produccion.tipodoc", 5).Tables(0)
             End If

@@ -49,7 +49,7 @@ Partial Public Class FrmCmp02
                 If (OdbConnection.sTipoSistema = "AdminPAQ") Then
                     iIdentFin = CInt(ICLSdevuelveDTS.DevuelveValor("MAX(ident)", "planea_produccion", "where IIF(seriedoc='',LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)),LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)))='" + CmbOrdProdIni.Text.Replace("'", "''") + "' and seccion<=2", "S"))
                 Else
-                    iIdentFin = CInt(ICLSdevuelveDTS.DevuelveValor("max(ident)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)) ELSE LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)) END = '" + CmbOrdProdIni.Text.Replace("'", "''") + "' and seccion<=2", "S"))
+                    iIdentFin = CInt(ICLSdevuelveDTS.DevuelveValor("max(ident)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)) ELSE LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)) END = '" + CmbOrdProdIni.Text.Replace("'", "''") + "' and seccion<=2", "S"))
                 End If
             End If
             sordenIni = CmbOrdProdIni.Text.Substring(0, CmbOrdProdIni.Text.IndexOf("-") - 3)

@@ -39,7 +39,7 @@ Partial Public Class FrmGen09
                 ' In this layout "observa" holds the document's observations, while the other
                 ' layout leaves it empty.
                 ds = ICLSDevuelveDts.DevuelveDTS(
-                    "M5.CCODIGOPRODUCTO AS codigo, M5.CNOMBREPRODUCTO AS nombre,M8.CRAZONSOCIAL AS cliente,DNL.FECHA AS fecha_manto,DNL.turno AS turno_manto,CASE WHEN(SERIEDOC='' or SERIEDOC=NULL) THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc+'_'+SERIEDOC)) END as orden_prod, " &
+                    "M5.CCODIGOPRODUCTO AS codigo, M5.CNOMBREPRODUCTO AS nombre,M8.CRAZONSOCIAL AS cliente,DNL.FECHA AS fecha_manto,DNL.turno AS turno_manto,CASE WHEN(SERIEDOC='' or SERIEDOC IS NULL) THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+LTRIM(RTRIM(tipodoc+'_'+SERIEDOC)) END as orden_prod, " &
                                 "PP.SERIE as Serie,FC.CFECHAEX01 AS fecha_cli,PP.CFECHAEX01 AS fecha_ent,PP.totalprod as totalprodPP,PP.salida_act,RTRIM(LTRIM(PP.proceso)) AS proceso,PP.PRODUCIR AS total_prod,PP.DURHORAS AS horas,PP.FINICIAL AS fecha_ini,PP.TINICIAL AS t_ini,PP.FFINAL AS fecha_fin,PP.TFINAL AS t_fin,RTRIM(LTRIM(PP.MAQUINA)) AS maquina,RTRIM(LTRIM(PP.MOLDE)) AS molde,mol.Nombre AS nombreMolde,PP.RECHUMANO AS rh," &
                                 "M8.COBSERVACIONES AS observa,PP.cancel_vir,'' AS intercalado,PP.orden AS ordenPP,RTRIM(LTRIM(PP.folio)) AS folioPP,RTRIM(LTRIM(PP.padre)) AS padrePP,RTRIM(LTRIM(PP.codigo)) AS codigoPP,PP.ident,PP.seccion,PP.mpreserva,PP.statord,M8.COBSERVACIONES as Observaciones",
                     "PLANEA_PRODUCCION PP " &
@@ -81,7 +81,7 @@ Partial Public Class FrmGen09
             Else
                 dtseries = ICLSDevuelveDts.DevuelveDTS(
                     "PS.Ident,PS.Identpp,PS.seccion,M5.CCODIGOPRODUCTO AS codigo,M5.CNOMBREPRODUCTO AS nombre,M8.CRAZONSOCIAL AS cliente,DNL.FECHA AS fecha_manto,RTRIM(LTRIM(PS.padre)) AS padrePP,RTRIM(LTRIM(PS.codigo)) AS codigoPP, " &
-                                "FC.CFECHAEX01 AS fecha_cli,PP.CFECHAEX01 AS fecha_ent,DNL.turno AS turno_manto,CASE WHEN(SERIEDOC='' or SERIEDOC=NULL) THEN LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc+'_'+SERIEDOC)) END as orden_prod," &
+                                "FC.CFECHAEX01 AS fecha_cli,PP.CFECHAEX01 AS fecha_ent,DNL.turno AS turno_manto,CASE WHEN(SERIEDOC='' or SERIEDOC IS NULL) THEN LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(PP.orden)+folio))+'->'+LTRIM(RTRIM(tipodoc+'_'+SERIEDOC)) END as orden_prod," &
                                 "PP.SERIE serie,PS.totalprod as totalprodPP,PP.salida_act,RTRIM(LTRIM(PP.proceso)) AS proceso,PP.PRODUCIR AS total_prod,PP.DURHORAS AS horas,PP.FINICIAL AS fecha_ini,PP.TINICIAL AS t_ini," &
                                 "PP.FFINAL AS fecha_fin,PP.TFINAL AS t_fin,RTRIM(LTRIM(PP.MAQUINA)) AS maquina,RTRIM(LTRIM(PP.MOLDE)) AS molde,PP.RECHUMANO AS rh,'' AS observa, PP.cancel_vir,'' AS intercalado," &
                                 "PS.idprodu01,PS.unidad,PS.cantidad,PS.cantidad_u,PS.producto,PS.mrp,PS.salida_act," &

@@ -112,7 +112,7 @@ Partial Public Class FrmGen22
         DejarMensajeEnModoDepuracion()
         ' The search form reads these shared G* fields, so they must be set before BuscaF3 is
         ' called.
-        GCampo1 = "CASE WHEN (seriedoc=NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+pp.folio))+'->'+RTRIM(LTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+pp.folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END"
+        GCampo1 = "CASE WHEN (seriedoc IS NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+pp.folio))+'->'+RTRIM(LTRIM(PP.tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+pp.folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END"
         GCampo2 = "cnombrep01"
         GCampo3 = "ident"
         Gtabla = "planea_produccion PP "

@@ -61,11 +61,11 @@ Public Class FrmGen28
             ' row_number over orden gives the same id_auto ordering as the renumbering loop above.
             ' Style 103 reads the text dates as dd/mm/yyyy.
             dtOrdProd = iclsDevuelveDts.DevuelveDTS("row_number() OVER (ORDER BY orden) as id_auto, folio, ident, cfecha", "(
-                                                    SELECT CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident, CONVERT(Date, d.cfecha, 103) as cfecha, pp.orden
+                                                    SELECT CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident, CONVERT(Date, d.cfecha, 103) as cfecha, pp.orden
                                                     From planea_produccion pp left join admDocumentos d on pp.orden = d.CFOLIO and isnull(pp.SERIEDOC, '') = isnull(d.CSERIEDOCUMENTO, '')
                                                     where pp.seccion=1 AND pp.padre='0' and pp.ent_prod>=0 and pp.bcierrecos=0 and d.CIDDOCUMENTODE = 2 and pp.tipodoc = 'P'
                                                     union
-                                                    SELECT CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident, CONVERT(Date, td.fecha, 103) as cfecha, pp.orden
+                                                    SELECT CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden,50)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as folio, pp.ident, CONVERT(Date, td.fecha, 103) as cfecha, pp.orden
                                                     From planea_produccion pp inner join transacciodocto td on pp.orden = td.folio and isnull(pp.SERIEDOC, '') = isnull(td.serie, '')
                                                     WHERE pp.seccion=1 AND pp.padre='0' and pp.ent_prod>=0 and td.concep = 'OP' and pp.tipodoc = 'OP'
                                                     ) op", "order by orden", 1).Tables(0)
@@ -227,10 +227,10 @@ Public Class FrmGen28
                                                      0).Tables(0)
             Else
                 dtComp = iclsDevuelveDts.DevuelveDTS("m5.CIDPRODUCTO, m5.CCODIGOPRODUCTO, m5.CNOMBREPRODUCTO," &
-                                                     "CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END ordprod," &
+                                                     "CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END ordprod," &
                                                      "pr.nombre proceso,pp.cantidad cantidad,pp.ent_prod entregas,CASE WHEN bcierrecos=0 THEN 'ABIERTA' ELSE 'CERRADA' END + '/' + CASE WHEN BACTIVA=0 THEN 'ACTIVA' ELSE 'DESACTIVADA' END,sufijo",
                                                      "planea_produccion pp inner join admProductos m5 on pp.idprodu01=m5.CIDPRODUCTO inner join procesos pr on pp.proceso=pr.clave",
-                                                     "where CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END in(select CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END from planea_produccion pp where pp.ident in(" + idents + ")) and pp.seccion between 1 and 2  order by orden,folio,tipodoc,sufijo",
+                                                     "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END in(select CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END from planea_produccion pp where pp.ident in(" + idents + ")) and pp.seccion between 1 and 2  order by orden,folio,tipodoc,sufijo",
                                                      0).Tables(0)
             End If
 

@@ -127,7 +127,7 @@ Partial Public Class FrmIng22
                     ' "OP" and seriedoc "X" give "15A->OP_X", or "15A->OP" with an empty series.
                     ' LTRIM strips the left padding that STR adds.
                     dtsFamilia = iClsDevuelveDts.DevuelveDTS(
-                                    "distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo, pp.cnombrep01 as Descripcion, pp.ident as Identificador",
+                                    "distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo, pp.cnombrep01 as Descripcion, pp.ident as Identificador",
                                     "planea_produccion pp inner join seguimiento s on pp.orden = s.cfolio and pp.SERIEDOC = s.SERIE INNER JOIN tblconceptostk ON s.estado = tblconceptostk.ident",
                                     "WHERE pp.seccion=1 AND pp.padre='0' AND s.estado >= 22 and pp.cancel_vir = 0 and pp.bcierrecos = 0 order by pp.ident", 3).Tables(0)
                 End If
@@ -148,7 +148,7 @@ Partial Public Class FrmIng22
                                     "WHERE pp.seccion=1 AND pp.padre='0' AND s.estado >= 22 and pp.cancel_vir = 0 and pp.bcierrecos = 0 and c.Estatus <> 0 order by pp.ident", 29).Tables(0)
                     Else
                         dtsFamilia = iClsDevuelveDts.DevuelveDTS(
-                                    "distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo, pp.cnombrep01 as Descripcion, pp.ident as Identificador",
+                                    "distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo, pp.cnombrep01 as Descripcion, pp.ident as Identificador",
                                     "planea_produccion pp inner join seguimiento s on pp.orden = s.cfolio and pp.SERIEDOC = s.SERIE INNER JOIN tblconceptostk ON s.estado = tblconceptostk.ident INNER jOIN tblCupones c on pp.ident = c.Id_docto",
                                     "WHERE pp.seccion=1 AND pp.padre='0' AND s.estado >= 22 and pp.cancel_vir = 0 and pp.bcierrecos = 0 and c.Estatus <> 0 order by pp.ident", 3).Tables(0)
                     End If

@@ -73,7 +73,7 @@ Partial Public Class FrmPln02
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             dtDatos = ICLSDevuelveDts.DevuelveDTS("finicial,ffinal,idprodu01,maquina,molde,tinicial,tfinal,pxhora,sufijo,ident", "planea_produccion ", "where IIF(seriedoc='', LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)), LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))='" & cboOrdenP.Text.Replace("'", "''") & "' and sufijo<=" & sufijo & " and seccion<3 order by sufijo desc", 0).Tables(0)
                         Else
-                            dtDatos = ICLSDevuelveDts.DevuelveDTS("finicial,ffinal,idprodu01,maquina,molde,tinicial,tfinal,pxhora,sufijo,ident", "planea_produccion", "where CASE WHEN (seriedoc=NULL or SERIEDOC='')  THEN LTRIM(RTRIM(str(orden)+folio+'->'+tipodoc)) ELSE LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ='" & cboOrdenP.Text.Replace("'", "''") & "' and sufijo<=" & sufijo & " and seccion<3 order by sufijo desc").Tables(0)
+                            dtDatos = ICLSDevuelveDts.DevuelveDTS("finicial,ffinal,idprodu01,maquina,molde,tinicial,tfinal,pxhora,sufijo,ident", "planea_produccion", "where CASE WHEN (seriedoc IS NULL or SERIEDOC='')  THEN LTRIM(RTRIM(str(orden)+folio+'->'+tipodoc)) ELSE LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ='" & cboOrdenP.Text.Replace("'", "''") & "' and sufijo<=" & sufijo & " and seccion<3 order by sufijo desc").Tables(0)
 
                         End If
                         Dim st As Byte

@@ -33,7 +33,7 @@ Partial Public Class FrmPln02
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 RESERVADO = ICLSDevuelveDts.DevuelveValor("SUM(PRODUCIR)", "planea_produccion", "WHERE IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))='" & cboOrdenP.Text.Trim & "' AND IDPRODU01=" & Idprodu01 & " AND CANCEL_VIR =" & canceladas & " AND proceso='" & Proceso & "'", "S")
             Else
-                RESERVADO = ICLSDevuelveDts.DevuelveValor("SUM(PRODUCIR)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ='" & cboOrdenP.Text.Trim & "' AND IDPRODU01=" & Idprodu01 & " AND CANCEL_VIR =" & canceladas & " AND proceso='" & Proceso & "'", "S")
+                RESERVADO = ICLSDevuelveDts.DevuelveValor("SUM(PRODUCIR)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ='" & cboOrdenP.Text.Trim & "' AND IDPRODU01=" & Idprodu01 & " AND CANCEL_VIR =" & canceladas & " AND proceso='" & Proceso & "'", "S")
             End If
             If RESERVADO = "" Or RESERVADO = "NULL" Then
                 RESERVADO = 0

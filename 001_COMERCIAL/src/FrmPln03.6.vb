@@ -126,7 +126,7 @@ Partial Public Class FrmPln03
                                        "planea_produccion pp",
                                        "where IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) in (SELECT distinct IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as Codigo from planea_produccion pp inner join seguimiento s on pp.orden = s.cfolio and pp.tipodoc = s.tipodoc and pp.SERIEDOC = s.SERIE INNER JOIN tblconceptostk c ON s.estado = c.ident where pp.seccion=1 and s.estado >= 21 and pp.producir > 0 and pp.cancel_vir=.F. and pp.bcierrecos=.F.) AND pp.padre = '0' order by pp.ident asc").Tables(0)
             Else
-                Folio = ICLSdevuelveDts.DevuelveDTS("distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo,pp.cnombrep01 Descripcion,pp.ident  Identificador",
+                Folio = ICLSdevuelveDts.DevuelveDTS("distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo,pp.cnombrep01 Descripcion,pp.ident  Identificador",
                                                     "planea_produccion pp inner join seguimiento s on pp.orden = s.cfolio and pp.tipodoc = s.tipodoc and pp.SERIEDOC = s.SERIE INNER JOIN tblconceptostk c ON s.estado = c.ident",
                                                     "where pp.seccion=1 and s.estado >= 21 and pp.producir > 0 and pp.cancel_vir=0 and pp.bcierrecos=0 and pp.padre='0' order by Identificador asc").Tables(0)
             End If
@@ -169,7 +169,7 @@ Partial Public Class FrmPln03
                                        "planea_produccion pp",
                                        "where IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) in (SELECT distinct IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as Codigo from planea_produccion pp inner join seguimiento s on pp.orden = s.cfolio and pp.tipodoc = s.tipodoc and pp.SERIEDOC = s.SERIE INNER JOIN tblconceptostk c ON s.estado = c.ident where pp.seccion=1 and s.estado >= 21 and pp.producir > 0 and pp.cancel_vir=.F. and pp.bcierrecos=.F.) AND pp.padre = '0' order by pp.ident asc").Tables(0)
             Else
-                Folio = ICLSdevuelveDts.DevuelveDTS("distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo,pp.cnombrep01 Descripcion,pp.ident  Identificador",
+                Folio = ICLSdevuelveDts.DevuelveDTS("distinct CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END as Codigo,pp.cnombrep01 Descripcion,pp.ident  Identificador",
                                                     "planea_produccion pp inner join seguimiento s on pp.orden = s.cfolio and pp.tipodoc = s.tipodoc and pp.SERIEDOC = s.SERIE INNER JOIN tblconceptostk c ON s.estado = c.ident",
                                                     "where pp.seccion=1 and s.estado >= 21 and pp.producir > 0 and pp.cancel_vir=0 and pp.bcierrecos=0 and pp.padre='0' order by Identificador asc").Tables(0)
             End If
@@ -203,7 +203,7 @@ Partial Public Class FrmPln03
             ' built in the folio pickers character for character, or the lookup finds nothing.
             txtFolioIniId.Text = ICLSdevuelveDts.DevuelveValor("min(pp.ident)", "planea_produccion pp", "where IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) = '" & Me.txtFolioIni.Text.Trim.Replace("'", "''") & "'", "S")
         Else
-            txtFolioIniId.Text = ICLSdevuelveDts.DevuelveValor("min(pp.ident)", "planea_produccion pp", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & Me.txtFolioIni.Text.Trim.Replace("'", "''") & "'", "S")
+            txtFolioIniId.Text = ICLSdevuelveDts.DevuelveValor("min(pp.ident)", "planea_produccion pp", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & Me.txtFolioIni.Text.Trim.Replace("'", "''") & "'", "S")
         End If
 
     End Sub
@@ -212,7 +212,7 @@ Partial Public Class FrmPln03
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             txtFolioFinId.Text = ICLSdevuelveDts.DevuelveValor("max(pp.ident)", "planea_produccion pp", "where IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) = '" & Me.txtFolioFin.Text.Trim.Replace("'", "''") & "'", "S")
         Else
-            txtFolioFinId.Text = ICLSdevuelveDts.DevuelveValor("max(pp.ident)", "planea_produccion pp", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & Me.txtFolioFin.Text.Trim.Replace("'", "''") & "'", "S")
+            txtFolioFinId.Text = ICLSdevuelveDts.DevuelveValor("max(pp.ident)", "planea_produccion pp", "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END = '" & Me.txtFolioFin.Text.Trim.Replace("'", "''") & "'", "S")
         End If
 
     End Sub

@@ -82,7 +82,7 @@ Partial Public Class FrmPln06
             OdbConnection.Gtabla = "transacciodocto INNER JOIN mgw10002 ON transacciodocto.codcteprov = mgw10002.ccodigoc01 "
             OdbConnection.GCondicion = "WHERE concep='OP' and "
         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-            OdbConnection.GCampo1 = "CASE WHEN (serie=NULL or serie='') THEN str(folio) ELSE str(folio)+'_'+serie END"
+            OdbConnection.GCampo1 = "CASE WHEN (serie IS NULL or serie='') THEN str(folio) ELSE str(folio)+'_'+serie END"
             OdbConnection.GCampo2 = "crazonsocial"
             OdbConnection.GCampo3 = "iddocto"
             OdbConnection.Gtabla = "transacciodocto INNER JOIN admclientes ON transacciodocto.codcteprov = admclientes.CCODIGOCLIENTE "

@@ -290,7 +290,7 @@ Public Class FrmRpEst02
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         sCond = "WHERE padre='0' and IIF((seriedoc='' or seriedoc=NULL),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)))='" & txtOrdInicio.Text.Replace("'", "''") & "'"
                     Else
-                        sCond = "WHERE padre='0' and CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ='" & txtOrdInicio.Text.Replace("'", "''") & "'"
+                        sCond = "WHERE padre='0' and CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END ='" & txtOrdInicio.Text.Replace("'", "''") & "'"
                     End If
 
                 Else
@@ -458,7 +458,7 @@ Public Class FrmRpEst02
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 Tabla = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(ORDEN)))+RTRIM(LTRIM(PP.FOLIO)+'->'+Tipodoc),RTRIM(LTRIM(STR(ORDEN)))+RTRIM(LTRIM(PP.FOLIO)+'->'+Tipodoc+'_'+seriedoc)) as folio,tDoc.fecha as fechaOrden,DOc1.CFECHA as FechaPedido,CCODIGOP01,M05.CNOMBREP01,cantidad,ent_prod,bcierrecos,bActiva,bEstatus,tipodoc", "planea_produccion PP inner join mgw10005 M05 on PP.idprodu01=M05.CIDPRODU01 LEFT JOIN transacciomovi tMov1 ON PP.cidmovim01=tMov1.idmovi LEFT join transacciodocto tDoc on tDoc.iddocto=tMov1.iddocto LEFT JOIN MGW10010 Mov1 ON PP.cidmovim01=Mov1.CIDMOVIM01 LEFT JOIN MGW10008 DOc1 on DOc1.CIDDOCUM01=Mov1.CIDDOCUM01", sCond, 0).Tables(0)
             Else
-                Tabla = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,
+                Tabla = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,
                                                             (select fecha from transacciodocto tDoc inner join transacciomovi tMov1 on tDoc.iddocto=tMov1.iddocto where tMov1.idmovi=planea_produccion.cidmovim01 and tipodoc='OP') as fechaOrden,
                                                             (select convert(date,DOc1.CFECHA,103) from admDocumentos DOc1 inner join admMovimientos Mov1 on DOc1.CIDDOCUMENTO=Mov1.CIDDOCUMENTO where Mov1.CIDMOVIMIENTO=planea_produccion.cidmovim01 and tipodoc='P') as FechaPedido,
                                                             convert(char,M05.CCODIGOPRODUCTO) codigo,M05.CNOMBREPRODUCTO,cantidad,ent_prod,bcierrecos,bActiva,bEstatus,tipodoc", "planea_produccion inner join admProductos M05 on planea_produccion.idprodu01=M05.CIDPRODUCTO", sCond, 0).Tables(0)

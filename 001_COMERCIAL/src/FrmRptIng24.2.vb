@@ -55,7 +55,7 @@ Partial Class FrmRptIng24
                                                      ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
-                             "DISTINCT CASE WHEN (transacciodocto.serie='' or transacciodocto.serie=NULL) THEN RTRIM(LTRIM(STR(transacciodocto.folio))) + '->' + RTRIM(LTRIM(transacciodocto.concep)) " &
+                             "DISTINCT CASE WHEN (transacciodocto.serie='' or transacciodocto.serie IS NULL) THEN RTRIM(LTRIM(STR(transacciodocto.folio))) + '->' + RTRIM(LTRIM(transacciodocto.concep)) " &
                              "ELSE RTRIM(LTRIM(STR(transacciodocto.folio))) + '->' + RTRIM(LTRIM(transacciodocto.concep))+'_'+RTRIM(LTRIM(transacciodocto.serie)) END as folio, " &
                              "transacciodocto.iddocto as ident, " &
                              "transacciodocto.folio, '' as relleno1,'' as relleno2",
@@ -91,14 +91,14 @@ Partial Class FrmRptIng24
                                                      ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioP = iCLSdevuelveDts.DevuelveDTS("" &
-                               "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
+                               "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
                                "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                       "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident inner join admMovimientos m on p.cidmovim01 = m.CIDMOVIMIENTO inner join admDocumentos d on m.CIDDOCUMENTO = d.CIDDOCUMENTO",
                                                       "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " AND s.estado >= 21 AND p.BACTIVA = 0 ORDER BY p.orden",
                                                       ModoConexion.Servidor).Tables(0)
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
-                              "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
+                              "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
                               "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) " &
                               "END as folio, p.ident, p.orden, p.tipodoc,p.cidmovim01",
                                                    "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
@@ -220,7 +220,7 @@ Partial Class FrmRptIng24
                 Else
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS(
                                 "" &
-                                 "DISTINCT CASE WHEN (transacciodocto.serie='' or transacciodocto.serie=NULL) THEN RTRIM(LTRIM(STR(transacciodocto.folio))) + '->' + RTRIM(LTRIM(transacciodocto.concep)) " &
+                                 "DISTINCT CASE WHEN (transacciodocto.serie='' or transacciodocto.serie IS NULL) THEN RTRIM(LTRIM(STR(transacciodocto.folio))) + '->' + RTRIM(LTRIM(transacciodocto.concep)) " &
                                  "ELSE RTRIM(LTRIM(STR(transacciodocto.folio))) + '->' + RTRIM(LTRIM(transacciodocto.concep+'_'+transacciodocto.serie)) END as folio, " &
                                  "transacciodocto.iddocto as ident, " &
                                  "transacciodocto.folio, '' as relleno1,'' as relleno2 ",
@@ -253,14 +253,14 @@ Partial Class FrmRptIng24
                                                      ModoConexion.Visual).Tables(0)
                 Else
                     dtsFolioP = iCLSdevuelveDts.DevuelveDTS("" &
-                        "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
+                        "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
                         "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                      "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                      " ON s.estado = c.ident inner join admMovimientos m on p.cidmovim01 = m.CIDMOVIMIENTO inner join admDocumentos d on m.CIDDOCUMENTO = d.CIDDOCUMENTO",
                                                      "WHERE p.seccion=1 AND p.padre='0' AND p.tipodoc = 'P' AND p.orden >= " & StrIdPrimero & " AND d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " AND s.estado >= 21 ORDER BY p.ident",
                                                      ModoConexion.Servidor).Tables(0)
                     dtsFolioO = iCLSdevuelveDts.DevuelveDTS("" &
-                        "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc=NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
+                        "DISTINCT CASE WHEN (p.seriedoc='' or p.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) " &
                         "ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio, p.ident, p.orden, p.tipodoc, p.cidmovim01",
                                                       "planea_produccion p inner join seguimiento s on p.orden = s.cfolio INNER JOIN tblconceptostk c" &
                                                       " ON s.estado = c.ident",

@@ -28,7 +28,7 @@ Public Class FrmUti01
                 dtPlanea = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
 
             Else
-                dtPlanea = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
+                dtPlanea = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
             End If
 
             ' Column 0 holds the label and hidden column 1 the ident. Free selection reads column
@@ -83,7 +83,7 @@ Public Class FrmUti01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,folio,SERIEDOC", "planea_produccion", "WHERE padre='0' and bcierrecos=0 and IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) between '" + txtOrdInicio.Text.Replace("'", "''") + "' and '" + txtOrdFin.Text.Replace("'", "''") + "'", 0).Tables(0)
                 Else
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,folio,SERIEDOC", "planea_produccion", "WHERE padre='0' and bcierrecos=0 and CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END between '" + txtOrdInicio.Text.Replace("'", "''") + "' and '" + txtOrdFin.Text.Replace("'", "''") + "'", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("orden,tipodoc,folio,SERIEDOC", "planea_produccion", "WHERE padre='0' and bcierrecos=0 and CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END between '" + txtOrdInicio.Text.Replace("'", "''") + "' and '" + txtOrdFin.Text.Replace("'", "''") + "'", 0).Tables(0)
                 End If
             ElseIf rdbFecha.Checked = True Then
                 Dim fecha_i As Date = dtpFechaI.Value
@@ -138,7 +138,7 @@ Public Class FrmUti01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dtPlaneaOrd = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))),idprodu01,ent_prod,ident,codigo,salida_act", "planea_produccion", "WHERE orden=" & dtPlanea(iPosOrd).Item(0) & " and folio='" & TextoSql(dtPlanea(iPosOrd).Item(2)) & "' and SERIEDOC='" & TextoSql(dtPlanea(iPosOrd).Item(3)) & "' AND tipodoc='" & TextoSql(dtPlanea(iPosOrd).Item(1)) & "' AND seccion<=2", 0).Tables(0)
                 Else
-                    dtPlaneaOrd = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc=NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END,idprodu01,ent_prod,ident,codigo,salida_act", "planea_produccion", "WHERE orden=" & dtPlanea(iPosOrd).Item(0) & " and folio='" & TextoSql(dtPlanea(iPosOrd).Item(2)) & "' and SERIEDOC='" & TextoSql(dtPlanea(iPosOrd).Item(3)) & "' and tipodoc='" & TextoSql(dtPlanea(iPosOrd).Item(1)) & "' AND seccion<=2", 0).Tables(0)
+                    dtPlaneaOrd = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc IS NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END,idprodu01,ent_prod,ident,codigo,salida_act", "planea_produccion", "WHERE orden=" & dtPlanea(iPosOrd).Item(0) & " and folio='" & TextoSql(dtPlanea(iPosOrd).Item(2)) & "' and SERIEDOC='" & TextoSql(dtPlanea(iPosOrd).Item(3)) & "' and tipodoc='" & TextoSql(dtPlanea(iPosOrd).Item(1)) & "' AND seccion<=2", 0).Tables(0)
                 End If
                 For iPos = 0 To dtPlaneaOrd.Rows.Count - 1  'A c/u de productos de la orden de producción.
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -217,7 +217,7 @@ Public Class FrmUti01
                     ' Second pass over the consumed items (seccion >= 3) of the same order.
                     dtPlaneaOrd = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))),idprodu01,salida_act,ident", "planea_produccion", "WHERE orden=" & dtPlanea(iPosOrd).Item(0) & " and folio='" & TextoSql(dtPlanea(iPosOrd).Item(2)) & "' and SERIEDOC='" & TextoSql(dtPlanea(iPosOrd).Item(3)) & "' AND tipodoc='" & TextoSql(dtPlanea(iPosOrd).Item(1)) & "' AND seccion>=3", 0).Tables(0)
                 Else
-                    dtPlaneaOrd = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc=NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END,idprodu01,salida_act,ident", "planea_produccion", "WHERE orden=" & dtPlanea(iPosOrd).Item(0) & " and folio='" & TextoSql(dtPlanea(iPosOrd).Item(2)) & "' and SERIEDOC='" & TextoSql(dtPlanea(iPosOrd).Item(3)) & "' AND tipodoc='" & TextoSql(dtPlanea(iPosOrd).Item(1)) & "' AND seccion>=3", 0).Tables(0)
+                    dtPlaneaOrd = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc IS NULL or seriedoc='') THEN LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE LTRIM(RTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END,idprodu01,salida_act,ident", "planea_produccion", "WHERE orden=" & dtPlanea(iPosOrd).Item(0) & " and folio='" & TextoSql(dtPlanea(iPosOrd).Item(2)) & "' and SERIEDOC='" & TextoSql(dtPlanea(iPosOrd).Item(3)) & "' AND tipodoc='" & TextoSql(dtPlanea(iPosOrd).Item(1)) & "' AND seccion>=3", 0).Tables(0)
                 End If
 
                 Dim bContinua As Byte = 0
@@ -331,7 +331,7 @@ Public Class FrmUti01
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     dtPlanea = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
                 Else
-                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc=NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
+                    dtPlanea = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc)) END as folio,ident", "planea_produccion", "WHERE seccion=1 AND padre='0' and bcierrecos=0 order by orden", 0).Tables(0)
                 End If
 
                 dgvFuente.Rows.Clear()

@@ -49,7 +49,7 @@ Public Class FrmVts02
                                                              "WHERE M8.cidconce01 = 2 AND M8.ccancelado = 0 AND M8.cunidade01 > 0 AND Seg.estado != 5 and pp.cancel_vir = .F.", 0)
 
             Else
-                dtsEncabezado = ICLSDevuelveDts.DevuelveDTS("distinct CIDDOCUMENTO as ciddocum01, M8.cfolio, CASE WHEN (pp.seriedoc='' or pp.seriedoc=NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END cfolioProd,CRAZONSOCIAL as crazonso01,CTOTALUNIDADES as ctotalun01,CUNIDADESPENDIENTES as cunidade01, Seg.tipodoc, Seg.serie",
+                dtsEncabezado = ICLSDevuelveDts.DevuelveDTS("distinct CIDDOCUMENTO as ciddocum01, M8.cfolio, CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END cfolioProd,CRAZONSOCIAL as crazonso01,CTOTALUNIDADES as ctotalun01,CUNIDADESPENDIENTES as cunidade01, Seg.tipodoc, Seg.serie",
                                                             "admDocumentos M8 INNER JOIN seguimiento Seg ON M8.cfolio = Seg.cfolio and M8.CSERIEDOCUMENTO = Seg.SERIE inner join planea_produccion pp on Seg.cfolio = pp.orden and Seg.SERIE = pp.SERIEDOC and Seg.tipodoc = pp.tipodoc",
                                                              "WHERE M8.CIDCONCEPTODOCUMENTO = 2 AND M8.ccancelado = 0 AND M8.CUNIDADESPENDIENTES > 0 AND Seg.estado != 5 and pp.cancel_vir = 0", 0)
             End If

@@ -268,7 +268,7 @@ namespace Librerias
             }
             else
             {
-                if (ibconectado != 4)
+                if (ibconectado != 2)
                 {
                     lblErrorRed.Text = "No se concretó la conexión al servidor, intentelo nuevamente.";
                 }

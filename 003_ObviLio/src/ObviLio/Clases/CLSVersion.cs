@@ -114,6 +114,8 @@ namespace ObviLio.Clases
                         + ".TKSPROD";
                         FileStream OBJARCHIVOWO = new FileStream(ARCHIVOPRODWO, FileMode.OpenOrCreate);
                         BinaryWriter EWO = new BinaryWriter(OBJARCHIVOWO);
+                        try
+                        {
                         for (int i = Convert.ToInt32(ttzgdebbm.pmerwxdqx(-176427754));
                             (i > btjjhgfjp.hzbbcfpvt(Tablas.Length, Convert.ToInt32(qnzyfoqnu.nscvgtyst(-864547161)))) == Convert.ToBoolean(ttzgdebbm.pmerwxdqx(-176427754));
                             i = jwzyquvfi.djjegglfo(i, Convert.ToInt32(qnzyfoqnu.nscvgtyst(-864547161))))
@@ -133,7 +135,11 @@ namespace ObviLio.Clases
                                 break;
                             }
                         }
-                        EWO.Close();
+                        }
+                        finally
+                        {
+                            EWO.Close();
+                        }
                         ObviLio.Properties.Settings.Default.VersionTTEK = Tablas[Convert.ToInt32(shbqzqosw.ftfwgcxdk(1980270559)),
                         Convert.ToInt32(yptghjfhg.cayauceqa(-925947277))];
                         // Save persists the user-scoped setting, so the next run takes the
@@ -306,6 +312,8 @@ namespace ObviLio.Clases
                         FileStream OBJARCHIVOWO = new FileStream(ARCHIVOPRODWO, FileMode.OpenOrCreate);
                         OBJARCHIVOWO.SetLength(0);
                         BinaryWriter EWO = new BinaryWriter(OBJARCHIVOWO);
+                        try
+                        {
                         for (int i = Convert.ToInt32(meryshpus.qtgevcvhy(-1968411747));
                             (i > ksjebisdt.wmcanppwv(Tablas.Length, Convert.ToInt32(meryshpus.qtgevcvhy(-1968411748)))) == Convert.ToBoolean(lbjcdxwky.iojbmeisp(-1359512726));
                             i = alcmocypt.sabxieazf(i, Convert.ToInt32(jxsdbyehp.ogsokovqt(-1011542910))))
@@ -325,7 +333,11 @@ namespace ObviLio.Clases
                                 break;
                             }
                         }
-                        EWO.Close();
+                        }
+                        finally
+                        {
+                            EWO.Close();
+                        }
                         bool eeeHB = System.IO.Directory.Exists(RUTAEMPRESA +
                             @"\TKTemp\" );
                         if (eeeHB)

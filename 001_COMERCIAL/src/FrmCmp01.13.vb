@@ -241,19 +241,15 @@ Partial Public Class FrmCmp01
                 '*******************************************************************************************
 
             End If
-            If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & ivaEmpresa)
-            Else
-                IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & ivaEmpresa)
-            End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & ivaEmpresa)
             Else
                 IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & ivaEmpresa)
             End If
-            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

@@ -76,8 +76,6 @@ namespace ObviLio.Clases
                         TABLASPREDETERMINADAS[CONT, 6] = Leer.ReadString();
                         CONT = CONT + 1;
                     }
-                    Leer.Close();
-                    E.Close();
                     }
                     BND = 1;
                 }

@@ -107,6 +107,7 @@ Partial Public Class FrmCos10
                 dgvDestino.Rows.Clear()
 
                 dgvFuente.Rows.Clear()
+                Me.cmbFolioInicio.Items.Clear()
                 If dts.Rows.Count > 0 Then
                     For i As Integer = 0 To dts.Rows.Count - 1
                         Me.cmbFolioInicio.Items.Add(dts(i).Item(0).ToString.Trim)
@@ -116,7 +117,7 @@ Partial Public Class FrmCos10
                     ' The start folio defaults to the first order by orden.
                     Me.cmbFolioInicio.Text = dts(0).Item(0).ToString.Trim
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        Me.cmbFolioFin.DataSource = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc+'_'+seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0").Tables(0)
+                        Me.cmbFolioFin.DataSource = iCLSdevuelveDts.DevuelveDTS("IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) as folio", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0 order by orden").Tables(0)
                     Else
                         Me.cmbFolioFin.DataSource = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as folio", "planea_produccion", "WHERE seccion=1 AND padre='0' and ent_prod>0 and bcierrecos=0").Tables(0)
                     End If

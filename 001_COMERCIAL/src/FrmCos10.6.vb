@@ -2,6 +2,8 @@ Partial Public Class FrmCos10
     Inherits System.Windows.Forms.Form
 
     Private Sub tsbGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbGuardar.Click
+        Dim bSDKIniciado As Boolean = False
+        Dim sDocImpreso As String = Nothing
         Try
             Dim sFechaOrden As String
             Dim sCodigo, sCodProd, sCodMov As String
@@ -9,7 +11,7 @@ Partial Public Class FrmCos10
             Dim mov As Double
             Dim sProd As String
             'VALIDACION DE EXISTENCIA DE FOLIO
-            If iCLSdevuelveDts.DevuelveValor("folio", "tblDistribucion", "where folio=" & txtFolio.Text & " group by folio", "S").Trim <> "NULL" Then
+            If iCLSdevuelveDts.DevuelveValor("folio", "tblDistribucion", "where folio=" & CLng(txtFolio.Text) & " group by folio", "S").Trim <> "NULL" Then
                 MsgBox("El folio ya fue procesado")
                 Exit Sub
             End If
@@ -60,6 +62,7 @@ Partial Public Class FrmCos10
                     End If
                 Next
                 iclsFuncionesSDK.iniciaSDK()
+                bSDKIniciado = True
                 For i As Integer = 0 To lstDistribucion.Count - 1
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         sCodProd = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" + lstDistribucion(i).codigo + "'", "S").Trim
@@ -80,6 +83,7 @@ Partial Public Class FrmCos10
                         Else
                             Call iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=0 WHERE CIDDOCUMENTO=" & rs(j)(1))
                         End If
+                        sDocImpreso = CStr(rs(j)(1))
 
                         Dim iIDR As String
                         iIDR = CStr(rs(j)(0))
@@ -100,10 +104,12 @@ Partial Public Class FrmCos10
                         Else
                             Call iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=" & rs(j)(1))
                         End If
+                        sDocImpreso = Nothing
 
                     Next
                 Next
                 iclsFuncionesSDK.terminaSDK()
+                bSDKIniciado = False
                 'Fin de asignacion del costo
 
                 For i As Integer = 0 To dgvProrrateo.RowCount - 1
@@ -130,8 +136,8 @@ Partial Public Class FrmCos10
                         End If
 
                         Dim sCostoUni As String = CDbl(dgvProrrateo.Item(cFolio.Name, i).Value / CDbl(dgvProrrateo.Item(cMP04.Name, i).Value)) + CDbl(dgvProrrateo.Item(cMP05.Name, i).Value)
-                        Call iClsManttoTablas.operacion("INSERT INTO tblDistribucion(folio,fecha,Ordenpro,idprodu01,idservic,cantidad,costouni,costoord,factor,resultad,composic,distribu,costonue) values(" + _
-                                                        txtFolio.Text + "," + sFechaOrden + ",'" & _
+                        Call iClsManttoTablas.operacion("INSERT INTO tblDistribucion(folio,fecha,Ordenpro,idprodu01,idservic,cantidad,costouni,costoord,factor,resultad,composic,distribu,costonue) values(" & _
+                                                        CLng(txtFolio.Text) & "," & sFechaOrden & ",'" & _
                                                         dgvProrrateo.Item(cMP01.Name, i).Value & "'," & _
                                                         sProd & "," & sCodigo & "," & _
                                                         CDbl(dgvProrrateo.Item(cMP04.Name, i).Value) & "," & _
@@ -166,7 +172,7 @@ Partial Public Class FrmCos10
                                 sFechaOrden = "{^" & dtpFecha.Value.ToString("MM/dd/yyyy") & "}"
                             Else
                                 sFechaOrden = "convert(date,'" & dtpFecha.Value.ToString("MM/dd/yyyy") & "',101)"
-                                sFechaOrden = "'" & dtpFecha.Value.ToString("MM/dd/yyyy") & "'"
+                                sFechaOrden = "'" & dtpFecha.Value.ToString("yyyyMMdd") & "'"
                             End If
 
                             mov = CDbl(sCostoUni) - CDbl(dgvProrrateo.Item(cCostoTotal.Name, i).Value)
@@ -175,7 +181,7 @@ Partial Public Class FrmCos10
                                                             dgvProrrateo.Item(cMP01.Name, i).Value & "'," & _
                                                             mov & "," & _
                                                             sCodigo & "," & _
-                                                            rs(0)(1) & "," & _
+                                                            rs(j)(1) & "," & _
                                                             CDbl(dgvProrrateo.Item(cFolio.Name, i).Value) & "," & _
                                                             rs(j)(0) & "," & _
                                                             sFechaOrden & ",'99','" & _
@@ -214,6 +220,14 @@ Partial Public Class FrmCos10
                 MsgBox("No hay datos existentes para el prorrateo")
             End If
         Catch ex As Exception
+            If sDocImpreso IsNot Nothing Then
+                If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                    Call iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=1 WHERE ciddocum01=" & sDocImpreso)
+                Else
+                    Call iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=" & sDocImpreso)
+                End If
+            End If
+            If bSDKIniciado Then iclsFuncionesSDK.terminaSDK()
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -75,13 +75,13 @@ Partial Public Class FrmCos10
 
     Private Sub btnRegresaUno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegresaUno.Click
         If dgvDestino.RowCount > 0 Then
-            dgvFuente.Rows.Add(New Object() {dgvDestino.Item(1, dgvDestino.CurrentRow.Index).Value, dgvDestino.Item(1, dgvDestino.CurrentRow.Index).Value})
+            dgvFuente.Rows.Add(New Object() {dgvDestino.Item(0, dgvDestino.CurrentRow.Index).Value, dgvDestino.Item(1, dgvDestino.CurrentRow.Index).Value})
             dgvDestino.Rows.RemoveAt(dgvDestino.CurrentRow.Index)
         End If
     End Sub
     Private Sub btnRegresaTodo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegresaTodo.Click
         For i As Integer = 0 To dgvDestino.RowCount - 1
-            dgvFuente.Rows.Add(New Object() {dgvDestino.Item(1, i).Value, dgvDestino.Item(1, i).Value})
+            dgvFuente.Rows.Add(New Object() {dgvDestino.Item(0, i).Value, dgvDestino.Item(1, i).Value})
         Next
         dgvDestino.Rows.Clear()
     End Sub

@@ -54,9 +54,9 @@ Public Class FrmCos11
             ' in the SQL.
             Dim sFolio As String = Val(txtFolio.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                itbProducto = iCLSdevuelveDts.DevuelveDTS("Ordenpro,CCODIGOPRODU01,CNOMBREP01,idservic,costouni,cantidad,costoord,factor,resultad,composic,distribu", "tblDistribucion TD inner join mgw10005 M05 on (TD.idprodu01=M05.CIDPRODU01)", "where folio=" & sFolio, 4).Tables(0)
+                itbProducto = iCLSdevuelveDts.DevuelveDTS("Ordenpro,CCODIGOPRODU01,CNOMBREP01,idservic,costouni,cantidad,costoord,factor,resultad,composic,distribu", "tblDistribucion TD inner join mgw10005 M05 on (TD.idprodu01=M05.CIDPRODU01)", "where folio=" & sFolio & " order by idservic", 4).Tables(0)
             Else
-                itbProducto = iCLSdevuelveDts.DevuelveDTS("Ordenpro,CCODIGOPRODUCTO,CNOMBREPRODUCTO,idservic,costouni,cantidad,costoord,factor,resultad,composic,distribu", "tblDistribucion TD inner join admProductos M05 on (TD.idprodu01=M05.CIDPRODUCTO)", "where folio=" & sFolio, 0).Tables(0)
+                itbProducto = iCLSdevuelveDts.DevuelveDTS("Ordenpro,CCODIGOPRODUCTO,CNOMBREPRODUCTO,idservic,costouni,cantidad,costoord,factor,resultad,composic,distribu", "tblDistribucion TD inner join admProductos M05 on (TD.idprodu01=M05.CIDPRODUCTO)", "where folio=" & sFolio & " order by idservic", 0).Tables(0)
             End If
 
             Dim prodAnterior As String = Nothing
@@ -70,7 +70,7 @@ Public Class FrmCos11
                 ' group stays together only if the rows arrive sorted by it.
                 If itbProducto.Rows(R).Item(3) <> prodAnterior Then
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        dgvProrrateo.Rows.Add(iCLSdevuelveDts.DevuelveValor("CCODIGOP01", "mgw10005", "where CIDPRODU01=" & itbProducto.Rows(R).Item(3), "S").Trim, iCLSdevuelveDts.DevuelveValor("CNOMBREP", "mgw10005", "where CIDPRODU01=" & itbProducto.Rows(R).Item(3), "S").Trim)
+                        dgvProrrateo.Rows.Add(iCLSdevuelveDts.DevuelveValor("CCODIGOP01", "mgw10005", "where CIDPRODU01=" & itbProducto.Rows(R).Item(3), "S").Trim, iCLSdevuelveDts.DevuelveValor("CNOMBREP01", "mgw10005", "where CIDPRODU01=" & itbProducto.Rows(R).Item(3), "S").Trim)
                     Else
                         dgvProrrateo.Rows.Add(iCLSdevuelveDts.DevuelveValor("CCODIGOPRODUCTO", "admProductos", "where CIDPRODUCTO=" & itbProducto.Rows(R).Item(3), "S").Trim, iCLSdevuelveDts.DevuelveValor("CNOMBREPRODUCTO", "admProductos", "where CIDPRODUCTO=" & itbProducto.Rows(R).Item(3), "S").Trim, "")
                     End If
@@ -120,7 +120,7 @@ Public Class FrmCos11
                     If dgvProrrateo.Item(2, rtem).Value <> "" Then
                         Dim itbdocumento_pr As DataTable
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            itbdocumento_pr = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,cfolio,cestadoc01", "mgw10008 M08 inner join admMovimientos M10 on M08.CIDDOCUM01=M10.CIDDOCUM01 inner join mgw10005 M05 on M10.CIDPRODU01=M05.CIDPRODU01", "where M10.CTEXTOEX01='" & Replace(dgvProrrateo.Item(0, rtem).Value & "", "'", "''") & "' and CIDDOCUMENTODE=32 and CCODIGOP01='" & Replace(dgvProrrateo.Item(1, rtem).Value & "", "'", "''") & "'", 0).Tables(0)
+                            itbdocumento_pr = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,cfolio,cestadoc01", "mgw10008 M08 inner join mgw10010 M10 on M08.CIDDOCUM01=M10.CIDDOCUM01 inner join mgw10005 M05 on M10.CIDPRODU01=M05.CIDPRODU01", "where M10.CTEXTOEX01='" & Replace(dgvProrrateo.Item(0, rtem).Value & "", "'", "''") & "' and M10.CIDDOCUM02=32 and CCODIGOP01='" & Replace(dgvProrrateo.Item(1, rtem).Value & "", "'", "''") & "'", 0).Tables(0)
                         Else
                             itbdocumento_pr = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,cfolio,CESTADOCONTABLE", "admDocumentos M08 inner join admMovimientos M10 on M08.CIDDOCUMENTO=M10.CIDDOCUMENTO inner join admProductos M05 on M10.CIDPRODUCTO=M05.CIDPRODUCTO", "where M10.CTEXTOEXTRA1='" & Replace(dgvProrrateo.Item(0, rtem).Value & "", "'", "''") & "' and M10.CIDDOCUMENTODE=32 and CCODIGOPRODUCTO='" & Replace(dgvProrrateo.Item(1, rtem).Value & "", "'", "''") & "'", 0).Tables(0)
                         End If
@@ -144,7 +144,7 @@ Public Class FrmCos11
                 For r As Integer = 0 To dgvProrrateo.Rows.Count - 1
                     If dgvProrrateo.Item(2, r).Value <> "" Then
                         Dim bandera As Boolean = False
-                        Dim cadena_reverso As String = Replace(dgvProrrateo.Item(0, r).Value & "", "'", "''") & "," & iCLSdevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAq", "cidprodu01", "cidproducto"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admproductos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", " where ccodigop01='", "where ccodigoproducto='") & Replace(dgvProrrateo.Item(1, r).Value & "", "'", "''") & "'", "I")
+                        Dim cadena_reverso As String = Replace(dgvProrrateo.Item(0, r).Value & "", "'", "''") & "," & iCLSdevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admproductos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", " where ccodigop01='", "where ccodigoproducto='") & Replace(dgvProrrateo.Item(1, r).Value & "", "'", "''") & "'", "I")
                         ' Several detail rows can share an order and product, so each pair is kept
                         ' once and reversed once.
                         For i As Integer = 0 To lstproductos_reverso.Count - 1
@@ -161,6 +161,7 @@ Public Class FrmCos11
                     End If
                 Next r
                 iclsFuncionesSDK.iniciaSDK()
+                Try
 
                 For lim As Integer = 0 To lstproductos_reverso.Count - 1
                     Dim separador As String = lstproductos_reverso.Item(lim)
@@ -179,34 +180,40 @@ Public Class FrmCos11
 
                     Dim sumadistrib As String = CDbl(iCLSdevuelveDts.DevuelveValor("sum(distribu)", "tblDistribucion", "where folio=" & sFolio & " and Ordenpro='" & cadenasep(0).ToString & "' and idprodu01=" & cadenasep(1), ""))
                     For idrevrso As Integer = 0 To itbmovimientos_pro.Rows.Count - 1
+                        Dim impreso As String = iCLSdevuelveDts.DevuelveValor("CIMPRESO", IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10008", "admDocumentos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where CIDDOCUM01=(select CIDDOCUM01 from mgw10010 where CIDMOVIM01=", "where CIDDOCUMENTO=(select CIDDOCUMENTO from admMovimientos where CIDMOVIMIENTO=") & itbmovimientos_pro.Rows(idrevrso).Item(0) & ")", "I")
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             ' CIMPRESO is cleared on the movement's document before the cost
-                            ' change. It is set back to 1 afterwards, and that restore runs before
+                            ' change. It is set back to its earlier value afterwards, and that restore runs before
                             ' resp is checked.
                             iClsManttoTablas.operacion("update M8 set M8.CIMPRESO=0 from mgw10008 M8 INNER JOIN mgw10010 M10 ON M8.CIDDOCUM01=M10.CIDDOCUM01 where M10.CIDMOVIM01=" & itbmovimientos_pro.Rows(idrevrso).Item(0))
                         Else
                             iClsManttoTablas.operacion("update M8 set M8.CIMPRESO=0 from admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO where M10.CIDMOVIMIENTO=" & itbmovimientos_pro.Rows(idrevrso).Item(0))
                         End If
-                        ' sumadistrib is replaced by the captured cost less its current value; for
+                        ' The new entry cost is the captured cost less sumadistrib; for
                         ' example 1,500 captured with 300 gives 1,200 as the new entry cost.
-                        sumadistrib = iCLSdevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccostoca01", "CCOSTOCAPTURADO"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10010", "admmovimientos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where cidmovim01=", "WHERE cidmovimiento=") & itbmovimientos_pro.Rows(idrevrso).Item(0), "I") - sumadistrib
+                        Dim costoEntrada As String = iCLSdevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccostoca01", "CCOSTOCAPTURADO"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10010", "admmovimientos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where cidmovim01=", "WHERE cidmovimiento=") & itbmovimientos_pro.Rows(idrevrso).Item(0), "I") - sumadistrib
                         Dim mov As String = itbmovimientos_pro.Rows(idrevrso).Item(0)
-                        resp = SDK_ADMW.fModificaCostoEntrada(mov, sumadistrib)
+                        resp = SDK_ADMW.fModificaCostoEntrada(mov, costoEntrada)
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            iClsManttoTablas.operacion("update M8 set M8.CIMPRESO=1 from mgw10008 M8 INNER JOIN mgw10010 M10 ON M8.CIDDOCUM01=M10.CIDDOCUM01 where M10.CIDMOVIM01=" & mov)
+                            iClsManttoTablas.operacion("update M8 set M8.CIMPRESO=" & impreso & " from mgw10008 M8 INNER JOIN mgw10010 M10 ON M8.CIDDOCUM01=M10.CIDDOCUM01 where M10.CIDMOVIM01=" & mov)
                         Else
-                            iClsManttoTablas.operacion("update M8 set M8.CIMPRESO=1 from admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO where M10.CIDMOVIMIENTO=" & mov)
+                            iClsManttoTablas.operacion("update M8 set M8.CIMPRESO=" & impreso & " from admDocumentos M8 INNER JOIN admMovimientos M10 ON M8.CIDDOCUMENTO=M10.CIDDOCUMENTO where M10.CIDMOVIMIENTO=" & mov)
                         End If
 
-                        ' This stops only the remaining movements of this pair; later pairs still
-                        ' run and overwrite resp.
+                        ' This stops the remaining movements of this pair; the check after this
+                        ' loop stops the later pairs.
                         If resp <> 0 Then
                             Exit For
                         End If
                     Next
+                    If resp <> 0 Then
+                        Exit For
+                    End If
                 Next lim
-                iclsFuncionesSDK.terminaSDK()
+                Finally
+                    iclsFuncionesSDK.terminaSDK()
+                End Try
 
                 ' With no detail rows, resp keeps its default 0, and the records are deleted
                 ' without any SDK call.

@@ -12,11 +12,13 @@ Partial Public Class FrmCos13
                 End If
                 If Me.txtCodigo.Text <> "" And Me.TxtDescrip.Text <> "" Then
 
-                    If iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "where codgtoext='" & Me.txtCodigo.Text & "' and tipogasto='" & sTipoGasto & "'", "S") = "NULL" Then
+                    If iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "where codgtoext='" & textoSql(Me.txtCodigo.Text) & "' and tipogasto='" & sTipoGasto & "'", "S") = "NULL" Then
+                        Dim dMonto As Double = CDbl(Me.txtMonto.Text)
+                        Dim dMonto1 As Double = CDbl(Me.txtMonto1.Text)
                         iClsManttoTablas.operacion("INSERT INTO tblgextras(codgtoext,nomgtoext,iunigtoext,tipogasto,ctacargo,ctaabono,tipo)" & _
-                                               "values('" & Me.txtCodigo.Text & "','" & Me.TxtDescrip.Text & "',0,'" & sTipoGasto & "','" & Me.txtCtaCargo.Text & "','" & Me.txtCtaAbono.Text & "','" & IIf(Me.rdbFijo.Checked = True, "F", "V") & "')")
+                                               "values('" & textoSql(Me.txtCodigo.Text) & "','" & textoSql(Me.TxtDescrip.Text) & "',0,'" & sTipoGasto & "','" & textoSql(Me.txtCtaCargo.Text) & "','" & textoSql(Me.txtCtaAbono.Text) & "','" & IIf(Me.rdbFijo.Checked = True, "F", "V") & "')")
 
-                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(" & CDbl(Me.txtMonto.Text) & IIf(sTipoSistema = "AdminPAQ", ",", ",'") & sFecha.ToString(IIf(sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & Me.txtCodigo.Text & "' and tipogasto='" & sTipoGasto & "'", "I") & "," & Me.txtMonto1.Text & ")")
+                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(" & dMonto & IIf(sTipoSistema = "AdminPAQ", ",", ",'") & sFecha.ToString(IIf(sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & textoSql(Me.txtCodigo.Text) & "' and tipogasto='" & sTipoGasto & "'", "I") & "," & dMonto1 & ")")
                         llenarGridMontos()
                         If Me.dgvMontos.Rows.Count > 0 Then
                             For x As Integer = 0 To Me.dgvMontos.Rows.Count - 1
@@ -38,9 +40,9 @@ Partial Public Class FrmCos13
             Else
 
                 If sCodAnt <> Me.txtCodigo.Text Then
-                    If iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "where codgtoext='" & Me.txtCodigo.Text & "'", "S") = "NULL" Then
+                    If iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "where codgtoext='" & textoSql(Me.txtCodigo.Text) & "'", "S") = "NULL" Then
                         mantenimientoMonto(sCodAnt, CDbl(Me.txtMonto.Text), CDbl(Me.txtMonto1.Text), "EE")
-                        iClsManttoTablas.operacion("update tblgextras set codgtoext='" & Me.txtCodigo.Text & "',nomgtoext='" & Me.TxtDescrip.Text & "',ctacargo='" & Me.txtCtaCargo.Text & "',ctaabono='" & Me.txtCtaAbono.Text & "' where codgtoext='" & sCodAnt & "' and tipogasto='" & sTipoGasto & "'")
+                        iClsManttoTablas.operacion("update tblgextras set codgtoext='" & textoSql(Me.txtCodigo.Text) & "',nomgtoext='" & textoSql(Me.TxtDescrip.Text) & "',ctacargo='" & textoSql(Me.txtCtaCargo.Text) & "',ctaabono='" & textoSql(Me.txtCtaAbono.Text) & "' where codgtoext='" & textoSql(sCodAnt) & "' and tipogasto='" & sTipoGasto & "'")
                         llenarGridMontos()
                         If Me.dgvMontos.Rows.Count > 0 Then
                             For x As Integer = 0 To Me.dgvMontos.Rows.Count - 1
@@ -58,9 +60,9 @@ Partial Public Class FrmCos13
                     End If
                 Else
                     mantenimientoMonto(sCodAnt, CDbl(Me.txtMonto.Text), CDbl(Me.txtMonto1.Text), "EE")
-                    iClsManttoTablas.operacion("update tblgextras set codgtoext='" & Me.txtCodigo.Text & "',nomgtoext='" & Me.TxtDescrip.Text & _
-                                               "',ctacargo='" & Me.txtCtaCargo.Text & "',ctaabono='" & Me.txtCtaAbono.Text & _
-                                               "' where codgtoext='" & Me.txtCodigo.Text & "' and tipogasto='" & sTipoGasto & "'")
+                    iClsManttoTablas.operacion("update tblgextras set codgtoext='" & textoSql(Me.txtCodigo.Text) & "',nomgtoext='" & textoSql(Me.TxtDescrip.Text) & _
+                                               "',ctacargo='" & textoSql(Me.txtCtaCargo.Text) & "',ctaabono='" & textoSql(Me.txtCtaAbono.Text) & _
+                                               "' where codgtoext='" & textoSql(Me.txtCodigo.Text) & "' and tipogasto='" & sTipoGasto & "'")
                     llenarGridMontos()
                     If Me.dgvMontos.Rows.Count > 0 Then
                         For x As Integer = 0 To Me.dgvMontos.Rows.Count - 1

@@ -8,6 +8,22 @@ Partial Public Class FrmCos13
         ' An empty code means no expense is selected, so nothing is deleted.
         If txtCodigo.Text <> "" Then
             If MsgBox("Esta seguro de eliminar el elemento seleccionasdo", MsgBoxStyle.YesNo) = vbYes Then
+                llenarGridMontos()
+                If dgvMontos.Rows.Count > 0 Then
+                    For i As Int32 = 0 To dgvMontos.Rows.Count - 1
+
+                        ' Only the first grid row whose first column matches the code is written
+                        ' to the audit log.
+                        If txtCodigo.Text = dgvMontos.Item(0, i).Value Then
+                            ' Columns 0 to 7 are joined with commas into one audit entry, as Guardar logs them.
+                            sValores = dgvMontos.Item(0, i).Value & "," & dgvMontos.Item(1, i).Value & "," & dgvMontos.Item(2, i).Value & "," & dgvMontos.Item(3, i).Value & "," & dgvMontos.Item(4, i).Value & "," & dgvMontos.Item(5, i).Value & "," & dgvMontos.Item(6, i).Value & "," & dgvMontos.Item(7, i).Value
+                            sModulo = Me.Text
+                            Call IClsFuncionesTK.bitacora(sValores, "Elimina", sModulo)
+                            Exit For
+                        End If
+                    Next
+                End If
+
                 ' Monthly amounts go first, found through their join to the expense; once the
                 ' tblgextras row is gone, the join can no longer reach them. Quotes are doubled so
                 ' the values stay inside their SQL literals.
@@ -17,20 +33,6 @@ Partial Public Class FrmCos13
                 nuevo()
 
                 llenarGridMontos()
-                If dgvMontos.Rows.Count > 0 Then
-                    For i As Int32 = 0 To dgvMontos.Rows.Count - 1
-
-                        ' Only the first grid row whose first column matches the code is written
-                        ' to the audit log.
-                        If txtCodigo.Text = dgvMontos.Item(0, i).Value Then
-                            ' Columns 2 to 8 are joined with commas into one audit entry.
-                            sValores = dgvMontos.Item(2, i).Value & "," & dgvMontos.Item(3, i).Value & "," & dgvMontos.Item(4, i).Value & "," & dgvMontos.Item(5, i).Value & "," & dgvMontos.Item(6, i).Value & "," & dgvMontos.Item(7, i).Value & "," & dgvMontos.Item(8, i).Value
-                            sModulo = Me.Text
-                            Call IClsFuncionesTK.bitacora(sValores, sOperacion, sModulo)
-                            Exit For
-                        End If
-                    Next
-                End If
                 MsgBox("La transacción exitosa", MsgBoxStyle.OkOnly)
             End If
         Else

@@ -23,7 +23,7 @@ Partial Public Class FrmCos13
                 workbook = app.Workbooks.Open(sRuta)
                 Dim sNomHoja As String = txtHoja.Text
 
-                worksheet = workbook.Worksheets.Item("Hoja1")
+                worksheet = workbook.Worksheets.Item(sNomHoja)
 
                 If validar(worksheet) Then
                     Dim xln As Integer = 13
@@ -38,14 +38,14 @@ Partial Public Class FrmCos13
                             Dim dMonto As Double
                             Dim dMonto2 As Double
                             If (sTipoGasto = Trim(worksheet.Range("H" & xln).Value)) Then
-                                Dim stipo As String = worksheet.Range("K" & xln).Value.ToString.Trim
+                                Dim stipo As String = Convert.ToString(worksheet.Range("K" & xln).Value).Trim
                                 If stipo = "Fijo" Then
                                     stipo = "F"
                                 Else
                                     stipo = "V"
                                 End If
-                                If (iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "WHERE codgtoext='" & sCodGasto & "' and tipogasto='" & sTipoGasto & "'", "S") = "NULL") Then
-                                    iClsManttoTablas.operacion("INSERT INTO tblgextras(codgtoext,nomgtoext,iunigtoext,tipogasto,ctacargo,ctaabono,tipo)values('" & sCodGasto & "','" & worksheet.Range("B" & xln).Value.ToString.Trim & "',0,'" & sTipoGasto & "','" & worksheet.Range("C" & xln).Value.ToString.Trim & "','" & worksheet.Range("D" & xln).Value.ToString.Trim & "','" & stipo & "')")
+                                If (iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "WHERE codgtoext='" & textoSql(sCodGasto) & "' and tipogasto='" & textoSql(sTipoGasto) & "'", "S") = "NULL") Then
+                                    iClsManttoTablas.operacion("INSERT INTO tblgextras(codgtoext,nomgtoext,iunigtoext,tipogasto,ctacargo,ctaabono,tipo)values('" & textoSql(sCodGasto) & "','" & textoSql(worksheet.Range("B" & xln).Value.ToString.Trim) & "',0,'" & textoSql(sTipoGasto) & "','" & textoSql(worksheet.Range("C" & xln).Value.ToString.Trim) & "','" & textoSql(worksheet.Range("D" & xln).Value.ToString.Trim) & "','" & stipo & "')")
 
                                     If rdbReal.Checked Then
                                         If worksheet.Range("E" & xln).Value.ToString.Trim = "" Then
@@ -54,7 +54,7 @@ Partial Public Class FrmCos13
                                             dMonto = CDbl(worksheet.Range("E" & xln).Value.ToString.Trim)
                                         End If
 
-                                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(" & dMonto & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", ",'") & dFecha.ToString(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & sCodGasto & "'", "I") & ",0)")
+                                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(" & dMonto & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", ",'") & dFecha.ToString(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & textoSql(sCodGasto) & "'", "I") & ",0)")
                                         iTipo = 1
                                     ElseIf rdbPresupuestado.Checked Then
                                         If worksheet.Range("F" & xln).Value.ToString.Trim = "" Then
@@ -62,7 +62,7 @@ Partial Public Class FrmCos13
                                         Else
                                             dMonto2 = CDbl(worksheet.Range("F" & xln).Value.ToString.Trim)
                                         End If
-                                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(0" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", ",'") & dFecha.ToString(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & sCodGasto & "'", "I") & "," & dMonto2 & ")")
+                                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(0" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", ",'") & dFecha.ToString(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & textoSql(sCodGasto) & "'", "I") & "," & dMonto2 & ")")
                                         iTipo = 2
                                     Else
                                         If worksheet.Range("E" & xln).Value.ToString.Trim = "" Then
@@ -76,7 +76,7 @@ Partial Public Class FrmCos13
                                             dMonto2 = CDbl(worksheet.Range("F" & xln).Value.ToString.Trim)
                                         End If
 
-                                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(" & dMonto & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", ",'") & dFecha.ToString(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & sCodGasto & "'", "I") & "," & dMonto2 & ")")
+                                        iClsManttoTablas.operacion("INSERT INTO tblmonext(monto,fecha,idgtoext,monto1)values(" & dMonto & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", ",'") & dFecha.ToString(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "{^yyyy/MM/dd}", "yyyyMMdd")) & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ",", "',") & iCLSdevuelveDts.DevuelveValor("idgtoext", "tblgextras", "where codgtoext='" & textoSql(sCodGasto) & "'", "I") & "," & dMonto2 & ")")
                                         iTipo = 3
                                     End If
                                 Else
@@ -115,6 +115,8 @@ Partial Public Class FrmCos13
                         MsgBox("No cuenta con la información necesaria", MsgBoxStyle.OkOnly)
                     End If
                 End If
+                workbook.Close(False)
+                app.Quit()
                 app = Nothing
                 workbook = Nothing
                 worksheet = Nothing
@@ -122,6 +124,8 @@ Partial Public Class FrmCos13
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            If workbook IsNot Nothing Then workbook.Close(False)
+            app.Quit()
             app = Nothing
             workbook = Nothing
             worksheet = Nothing

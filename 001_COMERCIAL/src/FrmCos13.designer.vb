@@ -727,7 +727,7 @@ Partial Class FrmCos13
         Me.txtHoja.Name = "txtHoja"
         Me.txtHoja.Size = New System.Drawing.Size(204, 23)
         Me.txtHoja.TabIndex = 47
-        Me.txtHoja.Text = "Hoja2"
+        Me.txtHoja.Text = "Hoja1"
         Me.txtHoja.Visible = False
         '
         'Label10

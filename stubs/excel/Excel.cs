@@ -3,7 +3,7 @@
 // .xlsx files, written and read through ClosedXML; no Excel is needed. What Excel would only
 // show on screen is done here as follows: Application.Visible = True saves every workbook not
 // yet saved (or opened from a file and not saved since) to the temp folder as LibroN.xlsx and asks
-// the desktop to open it; Quit does nothing.
+// the desktop to open it; Quit does nothing; Close drops the workbook from the application.
 // Workbook.ExportAsFixedFormat writes a real PDF, but a plain one: the text of each sheet's used
 // cells in rows and columns (Courier), without borders, colours, merges or images.
 using System;
@@ -146,6 +146,14 @@ namespace Microsoft.Office.Interop.Excel
             Xl.SaveAs(ruta);
             FullName = ruta;
             DeArchivo = false;
+        }
+
+        // Closes the workbook without saving (SaveChanges True saves it first, to FullName).
+        public void Close(object SaveChanges = null)
+        {
+            if (SaveChanges != null && Convert.ToBoolean(SaveChanges)) Xl.Save();
+            App.Libros.Remove(this);
+            Xl.Dispose();
         }
 
         internal void GuardarTemporal()

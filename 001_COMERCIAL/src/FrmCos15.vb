@@ -77,6 +77,7 @@ Public Class FrmCos15
 
 
                         End If
+                        DgvGastos.Item(2, ndx).Value = iCLSdevuelveDts.DevuelveValor("id_pross", "procesos", "where clave='" & Replace(Convert.ToString(DgvGastos.Item(0, ndx).Value), "'", "''") & "'", "S")
 
                     End If
                 Next
@@ -173,7 +174,7 @@ Public Class FrmCos15
 
     Private Sub DgvGastos_KeyUp(sender As Object, e As KeyEventArgs) Handles DgvGastos.KeyUp
         If MsgBox("Deseas eliminar, el elemento seleccionado", vbYesNo) = vbYes Then
-            iClsManttoTablas.operacion("Delete from tblConcepGastosPrinovio where idproceso=" & DgvGastos.Item(2, DgvGastos.CurrentRow.Index).Value)
+            iClsManttoTablas.operacion("Delete from tblConcepGastosPrinovio where idproceso=" & DgvGastos.Item(2, DgvGastos.CurrentRow.Index).Value & " and codconcep='" & Replace(txtCodigoP.Text, "'", "''") & "'")
             DgvGastos.Rows.RemoveAt(DgvGastos.CurrentRow.Index)
         End If
     End Sub

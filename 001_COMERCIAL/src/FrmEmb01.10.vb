@@ -4,7 +4,7 @@ Partial Public Class FrmEmb01
     Private Sub elimina()
         Try
 
-            If MsgBox("Realmente deseas Borrar la partida") Then
+            If MsgBox("Realmente deseas Borrar la partida", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                 If txtEstatus.Text = "1" Then
                     Exit Sub
@@ -39,7 +39,7 @@ Partial Public Class FrmEmb01
                                             Dim Cantidad As Double = Me.dgvEmbarques.Rows(i).Cells(15).Value
                                             UltimaExistencia = UltimaExistencia + Cantidad
                                             'guardamos la existencia actualizada
-                                            IClsManttoTablas.operacion("UPDATE acumuladolotestk SET " + "Cunidades = " & UltimaExistencia & " WHERE Cidprodu01=" + Trim(CStr(Me.dgvEmbarques.Rows(i).Cells(3).Value)) + "AND Lote='" + Trim(CStr(Me.dgvEmbarques.Rows(i).Cells(16).Value)).Replace("'", "''") + "' AND Cidalmacen=" + Trim(CStr(Me.dgvEmbarques.Rows(i).Cells(2).Value)))
+                                            IClsManttoTablas.operacion("UPDATE acumuladolotestk SET " + "Cunidades = " & UltimaExistencia & " WHERE Cidprodu01=" + Trim(CStr(Me.dgvEmbarques.Rows(i).Cells(3).Value)) + "AND Lote='" + Trim(CStr(Me.dgvEmbarques.Rows(i).Cells(6).Value)).Replace("'", "''") + "' AND Cidalmacen=" + Trim(CStr(Me.dgvEmbarques.Rows(i).Cells(2).Value)))
                                             contador(i) = 1
                                         End If
                                     Next
@@ -47,9 +47,9 @@ Partial Public Class FrmEmb01
                                     'eliminamos el movimiento
                                     IClsManttoTablas.operacion("DELETE FROM Mov_embarque WHERE Identpar =" & Me.dgvEmbarques.CurrentRow.Cells(14).Value)
                                     'cargamos el Grid
-                                    Dim filas = Me.dgvEmbarques.RowCount - 6
+                                    Dim filas = UBound(contador)
                                     Dim contadorcorrecto = 0
-                                    For i = 5 To filas
+                                    For i = 0 To filas
                                         If contador(i) <> 0 Then
                                             contadorcorrecto += 1
                                         End If
@@ -58,6 +58,7 @@ Partial Public Class FrmEmb01
                                     Me.dgvEmbarques.Rows.Clear()
                                     despliega()
                                     Me.txtPwd.Text = ""
+                                    Exit Sub
 
                                 Else
                                     'no entra ya que es cerrado manualmente
@@ -102,7 +103,7 @@ Partial Public Class FrmEmb01
                         Dim Cantidad As Double = Me.dgvEmbarques.CurrentRow.Cells(18).Value
                         UltimaExistencia = UltimaExistencia + Cantidad
                         'guardamos la existencia actualizada
-                        IClsManttoTablas.operacion("UPDATE acumuladolotestk SET " + "Cunidades = " & UltimaExistencia & " WHERE Cidprodu01=" + Trim(CStr(Me.dgvEmbarques.CurrentRow.Cells(22).Value)) + "AND Lote='" + Trim(CStr(Me.dgvEmbarques.CurrentRow.Cells(15).Value)).Replace("'", "''") + "' AND Cidalmacen=" + Trim(CStr(Me.dgvEmbarques.CurrentRow.Cells(12).Value)))
+                        IClsManttoTablas.operacion("UPDATE acumuladolotestk SET " + "Cunidades = " & UltimaExistencia & " WHERE Cidprodu01=" + Trim(CStr(Me.dgvEmbarques.CurrentRow.Cells(1).Value)) + "AND Lote='" + Trim(CStr(Me.dgvEmbarques.CurrentRow.Cells(17).Value)).Replace("'", "''") + "' AND Cidalmacen=" + Trim(CStr(Me.dgvEmbarques.CurrentRow.Cells(14).Value)))
 
                         ' termina
                         'eliminamos el movimiento
@@ -155,7 +156,7 @@ Partial Public Class FrmEmb01
     Private Sub tstLiberar_Click(sender As Object, e As EventArgs) Handles tstLiberar.Click
         Try
             If IClsDevuelveDts.DevuelveBand("folio", "Doc_embarque", "WHERE Folio = " & Val(txtFolio.Text)) <> 0 Then
-                If MsgBox("¿Deseas liberar el embarque? Una vez realizada esta operación no podrás hacer cambios a la hoja de embarques") Then
+                If MsgBox("¿Deseas liberar el embarque? Una vez realizada esta operación no podrás hacer cambios a la hoja de embarques", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     IClsManttoTablas.operacion("UPDATE doc_embarque SET estatus=1 WHERE Folio=" & Val(txtFolio.Text))
                     limpia()
                     cancelaFolio()
@@ -186,6 +187,7 @@ Partial Public Class FrmEmb01
             If txtEstatus.Text = "1" Then
                 IClsLlenaControl.Mensaje(LblInfo, picMsg, "No se puede realizar cambios al movimiento", 2)
                 picMsg.Focus()
+                Exit Sub
             End If
 
             If dgvEmbarques.Rows.Count > 0 Then

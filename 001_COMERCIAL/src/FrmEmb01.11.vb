@@ -119,7 +119,7 @@ Partial Public Class FrmEmb01
                                 Label23.Text = IClsDevuelveDts.DevuelveValor("E.Clave", "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado", "WHERE S.Cfolio =" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value & " AND E.ctipodoc=10", "S").Trim
                             Else
 
-                                If MsgBox("El pedido ya ha sido embarcado,Desea eliminar el (los) embraque(s)", 1024) = 1 Then
+                                If MsgBox("El pedido ya ha sido embarcado,Desea eliminar el (los) embraque(s)", 36) = 6 Then
                                     Dim resp As DataTable = IClsDevuelveDts.DevuelveDTS("Cidprodu01,cantidad,lote,Cidalmacen", "mov_embarque", "WHERE pedido=" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 1).Tables(0)
 
                                     Dim acumLote As String

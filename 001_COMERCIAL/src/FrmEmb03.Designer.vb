@@ -648,7 +648,7 @@ Partial Class FrmEmb03
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(-204, 12)
+        Me.Label8.Location = New System.Drawing.Point(6, 12)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 13)
         Me.Label8.TabIndex = 0

@@ -82,7 +82,7 @@ Public Class FrmEmb03
                 If operacion = "alta" Then
                     If ICLSdevuelveDts.DevuelveValor("unidad", "cat_unidades", "WHERE unidad=" & txtIdTrans.Text, "S").ToString = "NULL" Then
                         IClsManttoTablas.operacion("INSERT INTO cat_unidades(Unidad,Nombre,Placas,Nocircula,Estado)Values(" +
-                                                   txtIdTrans.Text + ",'" + txtTrans.Text + "','" + txtPlacas.Text + "'," + txtNocircula.Text + "," & CmbEstadoTrans.SelectedValue & ")")
+                                                   txtIdTrans.Text + ",'" + txtTrans.Text.Replace("'", "''") + "','" + txtPlacas.Text.Replace("'", "''") + "'," + txtNocircula.Text + "," & CmbEstadoTrans.SelectedValue & ")")
                     Else
                         MsgBox("El Id Transporte ya existe", vbExclamation)
                     End If
@@ -110,8 +110,9 @@ Public Class FrmEmb03
                                 dgvTransportes.Item("estado", dgvTransportes.CurrentRow.Index).Value = anterior
                             End If
                         End If
-                    Else
-                        IClsManttoTablas.operacion("UPDATE cat_unidades SET Nombre='" + txtTrans.Text + "',Placas='" + txtPlacas.Text + "',Nocircula=" + txtNocircula.Text +
+                    End If
+                    If band <> "" Then
+                        IClsManttoTablas.operacion("UPDATE cat_unidades SET Nombre='" + txtTrans.Text.Replace("'", "''") + "',Placas='" + txtPlacas.Text.Replace("'", "''") + "',Nocircula=" + txtNocircula.Text +
                                                ",Estado=" & CmbEstadoTrans.SelectedValue & " WHERE Unidad=" & dgvTransportes.Item("unidad", dgvTransportes.CurrentRow.Index).Value)
                     End If
 
@@ -166,9 +167,11 @@ Public Class FrmEmb03
                     End If
                 End If
             End If
-            IClsManttoTablas.operacion("UPDATE cat_unidades SET Nombre='" & dgvTransportes.Item("nombre", dgvTransportes.CurrentRow.Index).Value & "',Placas='" & dgvTransportes.Item("placas", dgvTransportes.CurrentRow.Index).Value &
-                                         "',Nocircula=" & dgvTransportes.Item("nocircula", dgvTransportes.CurrentRow.Index).Value & ",Estado=" & band &
-                                         " WHERE Unidad=" & dgvTransportes.Item("unidad", dgvTransportes.CurrentRow.Index).Value)
+            If band <> "" Then
+                IClsManttoTablas.operacion("UPDATE cat_unidades SET Nombre='" & dgvTransportes.Item("nombre", dgvTransportes.CurrentRow.Index).Value & "',Placas='" & dgvTransportes.Item("placas", dgvTransportes.CurrentRow.Index).Value &
+                                             "',Nocircula=" & dgvTransportes.Item("nocircula", dgvTransportes.CurrentRow.Index).Value & ",Estado=" & band &
+                                             " WHERE Unidad=" & dgvTransportes.Item("unidad", dgvTransportes.CurrentRow.Index).Value)
+            End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -204,7 +207,7 @@ Public Class FrmEmb03
     Private Sub Valid(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Try
             Dim c As Char = e.KeyChar
-            If Char.IsLetter(c) Then
+            If Char.IsLetter(c) Or Char.IsDigit(c) Or Char.IsControl(c) Then
                 e.KeyChar = UCase(e.KeyChar)
                 e.Handled = False
             Else
@@ -286,7 +289,7 @@ Public Class FrmEmb03
                     End If
                 End If
             Else
-                If txtIdTrans.Text <> "" Or txtTrans.Text <> "" Or txtPlacas.Text <> "" Or txtNocircula.Text <> 0 Then
+                If txtIdTrans.Text <> "" Or txtTrans.Text <> "" Or txtPlacas.Text <> "" Or Val(txtNocircula.Text) <> 0 Then
                     If MsgBox("Deseas salir del módulo sin guardar cambios", vbYesNo) = vbNo Then
                         e.Cancel = True
                     End If

@@ -435,8 +435,8 @@ Public Class FrmEti01
                                     "Col11 = '" & Me.lblCol11.Text.Replace("'", "''") & "' " &
                                     "Where Id = " & Me.lblTipo.Text)
 
-                    ' With no Where clause, this size is written to every row of tblEtiqueta.
-                    iClsManttoTablas.operacion("Update tblEtiqueta set Ancho = " & nudAncho.Value & ", Alto = " & nudAlto.Value)
+                    ' This size is written only to the row of the selected coupon type.
+                    iClsManttoTablas.operacion("Update tblEtiqueta set Ancho = " & nudAncho.Value & ", Alto = " & nudAlto.Value & " Where Id = " & Me.lblTipo.Text)
                     ICLSLlenaControl.Mensaje(Me.LblInfo, Me.picMensajes, "Guardado correctamente", 5)
 
                     ' Reloads the saved row so the grids show what was stored.

@@ -103,14 +103,14 @@ Public Class FrmGen002_Busquedas
         Try
 
             Dim ds As New DataSet
-            ds = clsMiDataSet.DevuelveDTS(sQsql, Gtabla, GCondicion & " Upper(" & sCampo2 & ") like Upper('%" & BuscaDat.Text.Replace("'", "''") & "%') order by " & GCampo3, True)
+            ds = clsMiDataSet.DevuelveDTS(sQsql, Gtabla, GCondicion & " Upper(" & sCampo2 & ") like Upper('%" & BuscaDat.Text.Replace("'", "''") & "%')" & If(GCampo3 = "", "", " order by " & GCampo3), True)
             dt = ds.Tables(0)
             Dim ii As Integer = dt.Rows.Count
             ContieneDat.DataSource = dt
             clsMiControl.TrimDataGridView(ContieneDat)
             With ContieneDat
                 .Columns("Descripcion").AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
-                .Columns("Identificador").Visible = False
+                If .Columns.Contains("Identificador") Then .Columns("Identificador").Visible = False
 
             End With
 
@@ -167,8 +167,8 @@ Public Class FrmGen002_Busquedas
         Try
 
             If ContieneDat.Rows.Count > 0 Then
-                Dim Qq1 As String = ContieneDat.CurrentRow.Cells(0).Value
-                If Trim(Qq1) <> "" Or Qq1 <> ".NULL." Then
+                Dim Qq1 As String = Convert.ToString(ContieneDat.CurrentRow.Cells(0).Value)
+                If Trim(Qq1) <> "" AndAlso Qq1 <> ".NULL." Then
                     If sTipoSistema = "AdminPAQ" Then
                         GCodigo = ContieneDat.CurrentRow.Cells(0).Value
                         GDescripcion = ContieneDat.CurrentRow.Cells(1).Value

@@ -25,8 +25,8 @@ Public Class FrmGen03
     Private Sub txtCodigoP_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoP.KeyDown
         If e.KeyCode = Keys.F3 Then
             ' True stored in a Byte becomes 255. Any nonzero value makes LostFocus skip its own
-            ' lookup and stops ConProducto from querying, because the F3 search already filled the
-            ' fields.
+            ' lookup, because the F3 search already filled the fields and ConProducto runs the
+            ' query.
             BbanderaF3 = True
             ICLSLlenaControl.Mensaje(Mensajes, Mensaje)
             Call ConProducto()
@@ -83,9 +83,7 @@ Public Class FrmGen03
             txtNombreP.Text = Trim(FrmGen002_Busquedas.GDescripcion)
             txtIdProd.Text = Trim(FrmGen002_Busquedas.Gidentificador)
             If txtNombreP.Text <> "NULL" And txtNombreP.Text <> "" Then
-                If BbanderaF3 = False Then
-                    Call ConsultarDatos()
-                End If
+                Call ConsultarDatos()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -122,8 +120,8 @@ Public Class FrmGen03
         BackgroundWorker1.RunWorkerAsync()
     End Sub
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ' cargarDatos runs on the worker thread but reads txtIdProd, txtLote and chkLote0, so
-        ' these must not change until the run completes.
+        ' cargarDatos runs on the worker thread and reads txtIdProd, txtLote and chkLote0
+        ' through Invoke on the UI thread.
         cargarDatos()
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -152,8 +150,16 @@ Public Class FrmGen03
     Friend Sub cargarDatos()
         Dim registros As Integer
         Try
-            If Trim(txtIdProd.Text) = "" Then
-                MessageBox.Show("Seleccione un producto válido", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Dim sIdProd As String = ""
+            Dim sLoteTxt As String = ""
+            Dim bLote0 As Boolean
+            Me.Invoke(New MethodInvoker(Sub()
+                                            sIdProd = txtIdProd.Text
+                                            sLoteTxt = txtLote.Text
+                                            bLote0 = chkLote0.Checked
+                                        End Sub))
+            If Trim(sIdProd) = "" Then
+                Me.Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, "Seleccione un producto válido", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Error)))
                 Exit Sub
             End If
             Dim sFiltro As String
@@ -163,11 +169,11 @@ Public Class FrmGen03
             Dim cLote As String
             Dim iProducto As Integer
             'aqui recibimos el lote buscado
-            cLote = Trim(txtLote.Text)
+            cLote = Trim(sLoteTxt)
             ' The text is converted to Integer. Non-numeric text throws, and the Catch below
             ' handles it.
-            iProducto = txtIdProd.Text
-            If (chkLote0.Checked > True) = False Then iEstatusLote = 1 Else iEstatusLote = 0
+            iProducto = sIdProd
+            If (bLote0 > True) = False Then iEstatusLote = 1 Else iEstatusLote = 0
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 sFiltro = ICLSLlenaControl.ElaboraFiltro(0, "CCODIGOA01", "'", "")
@@ -186,7 +192,7 @@ Public Class FrmGen03
             Else
                 Dim sCadena, consulta As String
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    dtAlmacen = ICLSdevuelveDts.DevuelveDTS("CIDALMACEN", "mgw10003", "WHERE ", 2).Tables(0)
+                    dtAlmacen = ICLSdevuelveDts.DevuelveDTS("CIDALMACEN", "mgw10003", If(sFiltro = "", "WHERE CIDALMACEN > 0", "WHERE " & sFiltro), 2).Tables(0)
                     sFiltro = "CIDALMACEN in("
                 Else
                     dtAlmacen = ICLSdevuelveDts.DevuelveDTS("CIDALMACEN", "admAlmacenes", If(sFiltro = "", "where CIDALMACEN > 0", "where " & sFiltro), 0).Tables(0)

@@ -138,9 +138,9 @@ Partial Public Class FrmGen05
                         "admProductos M5 INNER JOIN admMovimientos M10 ON M5.CIDPRODUCTO=M10.CIDPRODUCTO AND M5.CIDPRODUCTO != 0 AND M10.CUNIDADESPENDIENTES > (M10.CUNIDADES * 0.01)" & _
                             " LEFT JOIN admDocumentos M8 ON M8.CIDDOCUMENTO = M10.CIDDOCUMENTO AND M8.CIDDOCUMENTODE = 2 AND M8.CCANCELADO = 0 AND M8.CUNIDADESPENDIENTES > 0.01" & _
                             " INNER JOIN admClientes M2 ON M2.CIDCLIENTEPROVEEDOR = M8.CIDCLIENTEPROVEEDOR " & _
-                            " inner JOIN seguimiento Seg ON M8.CFOLIO = Seg.CFOLIO and M10.CNUMEROMOVIMIENTO=Seg.partida" & _
-                            " inner JOIN tblconceptostk Ctk ON Ctk.ident = Seg.ESTADO AND Ctk.ctipodoc = 10",
-                        "where tipodoc='P' ORDER BY Seg.CFOLIO,partida ASC")
+                            " LEFT JOIN seguimiento Seg ON M8.CFOLIO = Seg.CFOLIO and M10.CNUMEROMOVIMIENTO=Seg.partida and Seg.tipodoc='P'" & _
+                            " LEFT JOIN tblconceptostk Ctk ON Ctk.ident = Seg.ESTADO AND Ctk.ctipodoc = 10",
+                        "ORDER BY Seg.CFOLIO,partida ASC")
             End If
 
             ' FiltrarDatos and CargarDatosEmbarque both read this table, and they rely on the

@@ -291,7 +291,7 @@ Partial Class FrmGen07
     Me.txtCorreo.BackColor = System.Drawing.SystemColors.Control
     Me.txtCorreo.BorderStyle = System.Windows.Forms.BorderStyle.None
     Me.txtCorreo.Location = New System.Drawing.Point(88, 45)
-    Me.txtCorreo.MaxLength = 16
+    Me.txtCorreo.MaxLength = 32767
     Me.txtCorreo.Name = "txtCorreo"
     Me.txtCorreo.Size = New System.Drawing.Size(433, 13)
     Me.txtCorreo.TabIndex = 1

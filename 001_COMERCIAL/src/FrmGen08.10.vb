@@ -151,7 +151,10 @@ Partial Public Class FrmGen08
         If chkDecimalProd.Checked = True Then
             lbldecimal.Enabled = 1
             nuddecimales.Enabled = 1
-            nuddecimales.Value = CDec(ICLSDevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ident= 26 and ctipodoc=120", "S"))
+            Dim sDecimales As String = ICLSDevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ident= 26 and ctipodoc=120", "S").Trim
+            If sDecimales <> "NULL" Then
+                nuddecimales.Value = CDec(sDecimales)
+            End If
             lblTexto.Text = "Nota: El uso de esta opción solo aplica para ingeniería. Esta opción podría causar diferencias en sus costos e inventarios"
         Else
             lbldecimal.Enabled = 0
@@ -192,12 +195,13 @@ Partial Public Class FrmGen08
         Dim dgvActual As DataGridView = sender
 
         If txtCodUser.Text <> "" Then
-            If dgvActual.CurrentRow.Cells.Item("Column333").Value = "0" Then
-                dgvActual.CurrentRow.Cells.Item("Column37").Value = My.Resources.tick
-                dgvActual.CurrentRow.Cells.Item("Column36").Value = "1"
+            ' Columns as cargarPermisos fills them: 0 code, 2 image, 4 the "0"/"1" flag.
+            If dgvActual.CurrentRow.Cells.Item(4).Value = "0" Then
+                dgvActual.CurrentRow.Cells.Item(2).Value = My.Resources.tick
+                dgvActual.CurrentRow.Cells.Item(4).Value = "1"
             Else
-                dgvActual.CurrentRow.Cells.Item("Column37").Value = My.Resources.nada
-                dgvActual.CurrentRow.Cells.Item("Column333").Value = "0"
+                dgvActual.CurrentRow.Cells.Item(2).Value = My.Resources.nada
+                dgvActual.CurrentRow.Cells.Item(4).Value = "0"
             End If
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes)
         Else
@@ -259,8 +263,8 @@ Partial Public Class FrmGen08
             'recorremos los diferentes dgvPemisos y los limpiamos
             For i = 0 To lDgvPermisos.Count - 1
                 For j = 0 To lDgvPermisos(i).RowCount - 1
-                    lDgvPermisos(i)(0, j).Value = My.Resources.nada
-                    lDgvPermisos(i)(1, j).Value = "0"
+                    lDgvPermisos(i)(2, j).Value = My.Resources.nada
+                    lDgvPermisos(i)(4, j).Value = "0"
                 Next
             Next
 
@@ -270,7 +274,7 @@ Partial Public Class FrmGen08
                 For i = 0 To lDgvPermisos.Count - 1
 
                     ' clave is a comma-separated list of codes. For example, "3,7,12" ticks the
-                    ' rows whose third column is 3, 7 or 12. The text "NULL" means no row exists.
+                    ' rows whose code (first column) is 3, 7 or 12. The text "NULL" means no row exists.
                     Dim sConceptos = ICLSDevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=" & sIdUser & " and ctipodoc=" & lupdat(i), "S").Trim
 
                     If sConceptos <> "NULL" Then
@@ -279,9 +283,9 @@ Partial Public Class FrmGen08
                         For k = 0 To listaConceptos.Length - 1
 
                             For j = 0 To lDgvPermisos(i).RowCount - 1
-                                If listaConceptos(k) = lDgvPermisos(i)(2, j).Value Then
-                                    lDgvPermisos(i)(0, j).Value = My.Resources.tick
-                                    lDgvPermisos(i)(3, j).Value = "1"
+                                If listaConceptos(k) = lDgvPermisos(i)(0, j).Value Then
+                                    lDgvPermisos(i)(2, j).Value = My.Resources.tick
+                                    lDgvPermisos(i)(4, j).Value = "1"
                                     ' Only the first row matching each code is ticked.
                                     Exit For
                                 End If

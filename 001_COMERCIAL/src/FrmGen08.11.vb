@@ -115,7 +115,7 @@ Partial Public Class FrmGen08
             FlowLayoutPanel1.Enabled = False
             btnUsuario.Enabled = False
             txtCodUser.Enabled = False
-            txtDesUser.Enabled = True
+            txtDesUser.Enabled = False
         End If
 
     End Sub

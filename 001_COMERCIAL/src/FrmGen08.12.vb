@@ -209,6 +209,7 @@ Partial Public Class FrmGen08
 
     Private Sub txtCS_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCS.KeyDown
         Try
+            If e.KeyCode <> Keys.F3 Then Exit Sub
             BuscaF3()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -76,14 +76,14 @@ Partial Public Class FrmGen08
     End Sub
 
     Private Sub CellContentClick_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvUsuarios.CellContentClick
-        ' Column 0 decides the outcome: "0" shows the tick image and stores "1" in column 5, and
-        ' any other value shows the blank image and stores "0".
-        If dgvUsuarios.CurrentRow.Cells(0).Value = "0" Then
-            dgvUsuarios.CurrentRow.Cells(6).Value = My.Resources.tick
-            dgvUsuarios.CurrentRow.Cells(5).Value = "1"
+        ' Column 2 decides the outcome: "0" shows the tick image (column 1) and stores "1" in
+        ' column 2, and any other value shows the blank image and stores "0".
+        If dgvUsuarios.CurrentRow.Cells(2).Value = "0" Then
+            dgvUsuarios.CurrentRow.Cells(1).Value = My.Resources.tick
+            dgvUsuarios.CurrentRow.Cells(2).Value = "1"
         Else
-            dgvUsuarios.CurrentRow.Cells(6).Value = My.Resources.nada
-            dgvUsuarios.CurrentRow.Cells(5).Value = "0"
+            dgvUsuarios.CurrentRow.Cells(1).Value = My.Resources.nada
+            dgvUsuarios.CurrentRow.Cells(2).Value = "0"
         End If
     End Sub
 

@@ -687,7 +687,7 @@ Partial Class FrmGen08
         Me.ptbOpc11.BackColor = System.Drawing.Color.Transparent
         Me.ptbOpc11.Image = My.Resources.Resources.ExpanderDown
         Me.ptbOpc11.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ptbOpc11.Location = New System.Drawing.Point(706, 4)
+        Me.ptbOpc11.Location = New System.Drawing.Point(670, 4)
         Me.ptbOpc11.Name = "ptbOpc11"
         Me.ptbOpc11.Size = New System.Drawing.Size(15, 16)
         Me.ptbOpc11.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize

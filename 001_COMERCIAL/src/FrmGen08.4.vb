@@ -152,7 +152,7 @@ Partial Public Class FrmGen08
             If strValor2 = "NULL" Then
                 txtComidaSem(i).Text = FormatNumber(0, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
             Else
-                txtComidaSem(i).Text = FormatNumber(strValor2, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.True)
+                txtComidaSem(i).Text = FormatNumber(strValor2, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
             End If
         Next
 
@@ -195,6 +195,7 @@ Partial Public Class FrmGen08
             End If
 
             dgvEntregas.Rows.Clear()
+            dgvDevoluciones.Rows.Clear()
             For index = 0 To dtPermiso.Rows.Count - 1
                 ' Deliveries and returns are filled from the same document-32 rows.
                 dgvEntregas.Rows.Add(dtPermiso(index)(0).ToString.Trim, dtPermiso(index)(1).ToString.Trim, My.Resources.nada, dtPermiso(index)(2), "0")
@@ -214,6 +215,7 @@ Partial Public Class FrmGen08
             Else
                 dtPermiso = ICLSDevuelveDts.DevuelveDTS("CCODIGOCONCEPTO,CNOMBRECONCEPTO,CIDCONCEPTODOCUMENTO", "admConceptos", "where CIDDOCUMENTODE=33 and CCODIGOCONCEPTO in ('" & CvalorS & "')").Tables(0)
             End If
+            dgvConsumos.Rows.Clear()
             For index = 0 To dtPermiso.Rows.Count - 1
                 dgvConsumos.Rows.Add(dtPermiso(index)(0).ToString.Trim, dtPermiso(index)(1).ToString.Trim, My.Resources.nada, dtPermiso(index)(2), "0")
             Next

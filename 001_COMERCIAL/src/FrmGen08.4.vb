@@ -47,6 +47,7 @@ Partial Public Class FrmGen08
     Private Sub CargarCatIngenieria()
         Try
             Dim ds As New DataSet
+            dtCatIngenieria = ICLSDevuelveDts.DevuelveDTS("clave, descrip, ident", "tblconceptostk", "WHERE ctipodoc = 90").Tables(0)
             ds = ICLSDevuelveDts.DevuelveDTS("clave, descrip, ident", "tblconceptostk", "WHERE ctipodoc = 91")
             dtCatIMoldes = ds.Tables(0)
             valorD = ICLSDevuelveDts.DevuelveValor(" valor ", " tblconfiguraciontk ", "WHERE ident=26 AND ctipodoc=120", "S")

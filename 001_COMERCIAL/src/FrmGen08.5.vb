@@ -206,6 +206,12 @@ Partial Public Class FrmGen08
     ''' so rows start out unchanged and later change tracking reflects only the user's edits.
     ''' </summary>
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            ' The form stays locked (nothing half-loaded can be saved), but it can be closed.
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, e.Error.Message, 2)
+            ControlBox = True
+            Exit Sub
+        End If
         dgvCatVentas.DataSource = dtCatVentas
         ICLSLlenaControl.TrimDataGridView(dgvCatVentas)
         dtCatVentas.AcceptChanges()
@@ -216,6 +222,7 @@ Partial Public Class FrmGen08
         dgvCatPlaneacion.DataSource = dtCatPlaneacion
         ICLSLlenaControl.TrimDataGridView(dgvCatPlaneacion)
         dtCatPlaneacion.AcceptChanges()
+        dgvCatIngenieria.DataSource = dtCatIngenieria
         ICLSLlenaControl.TrimDataGridView(dgvCatIngenieria)
         dtCatIngenieria.AcceptChanges()
         dgvCatIMoldes.DataSource = dtCatIMoldes

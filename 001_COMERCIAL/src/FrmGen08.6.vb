@@ -11,7 +11,7 @@ Partial Public Class FrmGen08
 
             For Each trJefProd In dtCatGenerales.Rows
                 If trJefProd.RowState = DataRowState.Modified Then
-                    StrSqlUpdate = "UPDATE tblconceptostk SET clave = '" & trJefProd("clave") & "'" &
+                    StrSqlUpdate = "UPDATE tblconceptostk SET clave = '" & trJefProd("clave").ToString().Replace("'", "''") & "'" &
                                    " WHERE ident = " & trJefProd("ident") & " AND ctipodoc = 10"
 
                     ICLSManttoTablas.operacion(StrSqlUpdate)
@@ -22,7 +22,7 @@ Partial Public Class FrmGen08
 
             For Each trDNLaborales In dtCatDNLaborales.Rows
                 If trDNLaborales.RowState = DataRowState.Modified Then
-                    StrSqlUpdate = "UPDATE tblconceptostk SET clave = '" & trDNLaborales("clave") & "'" &
+                    StrSqlUpdate = "UPDATE tblconceptostk SET clave = '" & trDNLaborales("clave").ToString().Replace("'", "''") & "'" &
                                    " WHERE ident = " & trDNLaborales("ident") & " AND ctipodoc = 80"
 
                     ICLSManttoTablas.operacion(StrSqlUpdate)
@@ -30,8 +30,8 @@ Partial Public Class FrmGen08
 
                 If trDNLaborales.RowState = DataRowState.Added Then
                     identifica = 0
-                    identifica = CType(ICLSDevuelveDts.DevuelveValor(" MAX(ident) ", "  tblconceptostk ", " WHERE ctipodoc = 80", "S"), Int16)
-                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES (" & identifica + 1 & ",'" & trDNLaborales("clave") & "','" & trDNLaborales("descrip") & "', 'General',80,0)"
+                    identifica = CType(Val(ICLSDevuelveDts.DevuelveValor(" MAX(ident) ", "  tblconceptostk ", " WHERE ctipodoc = 80", "S")), Int16)
+                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES (" & identifica + 1 & ",'" & trDNLaborales("clave").ToString().Replace("'", "''") & "','" & trDNLaborales("descrip").ToString().Replace("'", "''") & "', 'General',80,0)"
 
                     ICLSManttoTablas.operacion(StrSqlInsert)
                 End If
@@ -90,7 +90,7 @@ Partial Public Class FrmGen08
             End If
 
             ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET validar=" & strAdminCOM & " where ident=78 and ctipodoc=102")
-            ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET descrip='" & txtClave.Text & "' where ident=79 and ctipodoc=102")
+            ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET descrip='" & txtClave.Text.Replace("'", "''") & "' where ident=79 and ctipodoc=102")
 
 
         Catch ex As Exception
@@ -109,16 +109,16 @@ Partial Public Class FrmGen08
             For Each trCatVentas In dtCatVentas.Rows
                 If trCatVentas.RowState = DataRowState.Added Then
                     identifica = 0
-                    identifica = CType(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE ctipodoc = 40", "S"), Int16)
+                    identifica = CType(Val(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE ctipodoc = 40", "S")), Int16)
 
-                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES(" & identifica + 1 & ", 'V', '" & trCatVentas("descrip") & "', 'Ventas', 40" & ", 0)"
+                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES(" & identifica + 1 & ", 'V', '" & trCatVentas("descrip").ToString().Replace("'", "''") & "', 'Ventas', 40" & ", 0)"
 
                     ICLSManttoTablas.operacion(StrSqlInsert)
                 End If
 
                 If trCatVentas.RowState = DataRowState.Modified Then
-                    StrSqlUpdate = "UPDATE tblconceptostk SET descrip = '" & trCatVentas("descrip") & "'" &
-                                   " WHERE ident = " & trCatVentas("ident") & " AND ctipodoc = 40"
+                    StrSqlUpdate = "UPDATE tblconceptostk SET descrip = '" & trCatVentas("descrip").ToString().Replace("'", "''") & "'" &
+                                   " WHERE clave = 'V' AND ident = " & trCatVentas("ident") & " AND ctipodoc = 40"
 
                     ICLSManttoTablas.operacion(StrSqlUpdate)
                 End If
@@ -140,12 +140,12 @@ Partial Public Class FrmGen08
                         identifica2 = CInt(identificador)
                     End If
 
-                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES(" & identifica2 + 1 & ", 'PC - V', '" & trCVentasP("descrip") & "', 'Ventas', 41" & ", 0)"
+                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES(" & identifica2 + 1 & ", 'PC - V', '" & trCVentasP("descrip").ToString().Replace("'", "''") & "', 'Ventas', 41" & ", 0)"
 
                     ICLSManttoTablas.operacion(StrSqlInsert)
                 End If
                 If trCVentasP.RowState = DataRowState.Modified Then
-                    StrSqlUpdate = "UPDATE tblconceptostk SET descrip = '" & trCVentasP("descrip") & "'" &
+                    StrSqlUpdate = "UPDATE tblconceptostk SET descrip = '" & trCVentasP("descrip").ToString().Replace("'", "''") & "'" &
                                    " WHERE ident = " & trCVentasP("ident") & " AND ctipodoc = 41"
 
                     ICLSManttoTablas.operacion(StrSqlUpdate)
@@ -206,13 +206,13 @@ Partial Public Class FrmGen08
                     identifica = 0
                     identifica = CType(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE clave = 'T' AND ctipodoc = 40", "S"), Int16)
 
-                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES(" & identifica + 1 & ", 'T', '" & trCatTesoreria("descrip") & "', 'Tesoreria', 40" & ", 0)"
+                    StrSqlInsert = "INSERT INTO tblconceptostk VALUES(" & identifica + 1 & ", 'T', '" & trCatTesoreria("descrip").ToString().Replace("'", "''") & "', 'Tesoreria', 40" & ", 0)"
 
                     ICLSManttoTablas.operacion(StrSqlInsert)
                 End If
 
                 If trCatTesoreria.RowState = DataRowState.Modified Then
-                    StrSqlUpdate = "UPDATE tblconceptostk SET descrip = '" & trCatTesoreria("descrip") & "'" &
+                    StrSqlUpdate = "UPDATE tblconceptostk SET descrip = '" & trCatTesoreria("descrip").ToString().Replace("'", "''") & "'" &
                                    " WHERE clave = 'T' AND ident = " & trCatTesoreria("ident") & " AND ctipodoc = 40"
 
                     ICLSManttoTablas.operacion(StrSqlUpdate)

@@ -124,8 +124,8 @@ Partial Public Class FrmGen08
                     ' 120 is not.
                     folio = CInt(IIf(TxtFolCupones.Text.Trim = "", 0, TxtFolCupones.Text.Trim)) > CInt(IIf(TxtUltFolCupones.Text.Trim = "", 0, TxtUltFolCupones.Text.Trim))
                     If folio = True Then
-                        ' This updates every row with validar = 1 under ctipodoc 662.
-                        ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor= " & TxtFolCupones.Text.Trim & " WHERE validar = 1 and ctipodoc = 662")
+                        ' This updates every row with validar true under ctipodoc 662.
+                        ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor= " & TxtFolCupones.Text.Trim & " WHERE validar = " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ".T.", "1") & " and ctipodoc = 662")
                     End If
                 End If
             End If
@@ -188,8 +188,8 @@ Partial Public Class FrmGen08
                     ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & IDmax + 1 & ", 'PNOP', '" & Replace(ROW("descrip").ToString, "'", "''") & "', 'Planeacion', 70, 0)")
                 End If
                 If ROW.RowState = DataRowState.Modified Then
-                    ' The match is by ident alone, with no clave or ctipodoc filter.
-                    ICLSManttoTablas.operacion("UPDATE tblconceptostk SET descrip = '" & Replace(ROW("descrip").ToString, "'", "''") & "'" & " WHERE ident = " & ROW("ident"))
+                    ' The match is by ident within the planning clave and ctipodoc.
+                    ICLSManttoTablas.operacion("UPDATE tblconceptostk SET descrip = '" & Replace(ROW("descrip").ToString, "'", "''") & "'" & " WHERE ident = " & ROW("ident") & " AND clave = 'PNOP' AND ctipodoc = 70")
                 End If
             Next
             '***Dias de antelacion para planear una compra

@@ -10,8 +10,8 @@ Partial Public Class FrmGen08
         Try
 
             For fila = (dgvCatIngenieria.RowCount - 1) To 0 Step -1
-                ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave='" & dgvCatIngenieria.Rows(fila).Cells("Iclave").Value &
-                                    "',descrip='" & dgvCatIngenieria.Rows(fila).Cells("Idesc").Value &
+                ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave='" & SqlTexto(dgvCatIngenieria.Rows(fila).Cells("Iclave").Value) &
+                                    "',descrip='" & SqlTexto(dgvCatIngenieria.Rows(fila).Cells("Idesc").Value) &
                                     "',valida=" & dgvCatIngenieria.Rows(fila).Cells("Iabrev").Value &
                                     " WHERE ident = " & dgvCatIngenieria.Rows(fila).Cells("idIng").Value &
                                     " AND ctipodoc = 90")
@@ -20,11 +20,12 @@ Partial Public Class FrmGen08
             For Each row As DataRow In dtCatIMoldes.Rows
                 If row.RowState = DataRowState.Added Then
                     Dim nuevo_i As Int16 = 0
-                    nuevo_i = CShort(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE ctipodoc = 91", "S"))
+                    Dim sMax As String = ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE ctipodoc = 91", "S").Trim()
+                    If sMax <> "NULL" AndAlso sMax <> "" Then nuevo_i = CShort(sMax)
                     ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & (nuevo_i + 1) & ", '" & row("clave") & "', ' ', 'Ingenieria', 91, 0)")
                 End If
                 If row.RowState = DataRowState.Modified Then
-                    ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave = '" & row("clave") & "'" _
+                    ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave = '" & SqlTexto(row("clave")) & "'" _
                     & " WHERE ident = " & row("ident") & " AND ctipodoc = 91")
                 End If
             Next
@@ -94,7 +95,7 @@ Partial Public Class FrmGen08
 
             For Each row As DataRow In dtCatAlmacenes.Rows
                 If row.RowState = DataRowState.Modified Then
-                    ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave = '" & row("clave") & "'" _
+                    ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave = '" & SqlTexto(row("clave")) & "'" _
                     & " WHERE ident = " & row("ident") & " AND ctipodoc = 1000")
                 End If
             Next
@@ -111,7 +112,7 @@ Partial Public Class FrmGen08
             ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET validar = " & valor & " WHERE ident = 15 AND ctipodoc = 101") 'PRODUCCION
 
             Dim valor3 As String
-            valor3 = Microsoft.VisualBasic.IIf(txtTiempoTolerancia.Text <> "", txtTiempoTolerancia.Text, "0")
+            valor3 = NumSql(Microsoft.VisualBasic.IIf(txtTiempoTolerancia.Text <> "", txtTiempoTolerancia.Text, "0"))
 
             ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET Valor = " & valor3 & " WHERE ident = 31 AND ctipodoc = 101") 'PRODUCCION
 
@@ -188,14 +189,14 @@ Partial Public Class FrmGen08
             Next
 
             If sIdUser <> "" Then
-                lsPermisos = txtCodConcepEnt.Text.Trim & "," & txtCodAlmEnt.Text.Trim
+                lsPermisos = SqlTexto(txtCodConcepEnt.Text.Trim & "," & txtCodAlmEnt.Text.Trim)
                 If ICLSDevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=" & sIdUser & " and ctipodoc=1005", "S").Trim = "NULL" Then
                     ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & sIdUser & ",'" & lsPermisos & "', 'Concepto y Almacén asumido para los movimientos en automáticos Entradas', 'Permisos Usuarios',1005,0)")
                 Else
                     ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave='" & lsPermisos & "' WHERE ident=" & sIdUser & " and ctipodoc=1005")
                 End If
 
-                lsPermisos = txtCodConcepSal.Text.Trim & "," & txtCodAlmSal.Text.Trim
+                lsPermisos = SqlTexto(txtCodConcepSal.Text.Trim & "," & txtCodAlmSal.Text.Trim)
                 If ICLSDevuelveDts.DevuelveValor("clave", "tblconceptostk", "WHERE ident=" & sIdUser & " and ctipodoc=1006", "S").Trim = "NULL" Then
                     ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & sIdUser & ",'" & lsPermisos & "', 'Concepto y Almacén asumido para los movimientos en automáticos Salidas', 'Permisos Usuarios',1006,0)")
                 Else
@@ -212,17 +213,17 @@ Partial Public Class FrmGen08
             If exist = "NULL" Then
                 Dim ident = ICLSDevuelveDts.DevuelveValor("max (ident)+1", "tblconfiguraciontk", "", "S").Trim
 
-                ICLSManttoTablas.operacion("insert into tblconfiguraciontk(ident,valor,descrip,validar,ctipodoc) values(" & ident & "," & txtComidaSem.Item(i).Text & ",'" & sSemana.Item(i) & "',0,661)")
+                ICLSManttoTablas.operacion("insert into tblconfiguraciontk(ident,valor,descrip,validar,ctipodoc) values(" & ident & "," & NumSql(txtComidaSem.Item(i).Text) & ",'" & sSemana.Item(i) & "',0,661)")
             Else
-                ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor=" & txtComidaSem.Item(i).Text & " WHERE ctipodoc=661 and descrip='" & sSemana.Item(i) & "'")
+                ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor=" & NumSql(txtComidaSem.Item(i).Text) & " WHERE ctipodoc=661 and descrip='" & sSemana.Item(i) & "'")
             End If
 
             If exist2 = "NULL" Then
                 Dim ident2 = ICLSDevuelveDts.DevuelveValor("max (ident)+1", "tblconfiguraciontk", "", "S").Trim
 
-                ICLSManttoTablas.operacion("insert into tblconfiguraciontk(ident,valor,descrip,validar,ctipodoc) values(" & ident2 & "," & txtJornadaSem.Item(i).Text & ",'" & sSemana.Item(i) & "',0,663)")
+                ICLSManttoTablas.operacion("insert into tblconfiguraciontk(ident,valor,descrip,validar,ctipodoc) values(" & ident2 & "," & NumSql(txtJornadaSem.Item(i).Text) & ",'" & sSemana.Item(i) & "',0,663)")
             Else
-                ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor=" & txtJornadaSem.Item(i).Text & " WHERE ctipodoc=663 and descrip='" & sSemana.Item(i) & "'")
+                ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor=" & NumSql(txtJornadaSem.Item(i).Text) & " WHERE ctipodoc=663 and descrip='" & sSemana.Item(i) & "'")
             End If
         Next
 
@@ -231,9 +232,20 @@ Partial Public Class FrmGen08
     End Sub
 
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+        End If
         MandarCargarDatos()
 
     End Sub
+
+    Private Function SqlTexto(ByVal valor As Object) As String
+        Return Convert.ToString(valor).Replace("'", "''")
+    End Function
+
+    Private Function NumSql(ByVal texto As String) As String
+        Return CDbl(texto).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
     Private Sub EliminarCatVentas()
         Try

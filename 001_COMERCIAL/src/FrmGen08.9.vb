@@ -45,7 +45,7 @@ Partial Public Class FrmGen08
                     EliminarCatPlaneacion()
                 End If
             Case 2
-                If dgvCatIngenieria.Rows.Count > 1 Then
+                If dgvCatIMoldes.Rows.Count > 1 Then
                     EliminarCatIngenieria()
                 End If
             Case 4
@@ -178,7 +178,7 @@ Partial Public Class FrmGen08
         Dim cadenas() As String = codigos.Split(separador)
         For i As Integer = 0 To cadenas.Length - 1
             For j As Integer = 0 To grid.Rows.Count - 1
-                If grid.Item("codigo", j).Value.ToString() = cadenas(i).ToString() Then
+                If Not grid.Rows(j).IsNewRow AndAlso Convert.ToString(grid.Item("codigo", j).Value) = cadenas(i).ToString() Then
                     grid.Rows(j).Cells("ACselec").Value = "True"
                 End If
             Next
@@ -301,7 +301,7 @@ Partial Public Class FrmGen08
             Exit Sub
         End If
 
-        If Len(txtIdEmpresa.Text) < 3 Then
+        If Len(txtIdEmpresa.Text) >= 3 Then
             e.Handled = True
             Exit Sub
         End If

@@ -18,11 +18,10 @@ Partial Public Class FrmGen09
         Try
 
             If rdoProdMaq.Checked = True Then
-                ' A row matches when its start or its end falls inside the range. A job that
-                ' starts before the range and ends after it has neither end inside, so it is left
-                ' out.
+                ' A row matches when its start or its end falls inside the range, or when it
+                ' starts before the range and ends after it.
                 filtro = "((fecha_ini >= '" + dtpFechaIniProd.Text + "' AND fecha_ini <= '" + dtpFechaFinProd.Text + "') OR (fecha_fin >= '" + dtpFechaIniProd.Text + "' " +
-                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "')) AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
+                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "') OR (fecha_ini <= '" + dtpFechaIniProd.Text + "' AND fecha_fin >= '" + dtpFechaFinProd.Text + "')) AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
                 ' A False Checked compares equal to 0, so the process condition is added only when
                 ' "all processes" is unticked.
                 If chkTodosProcesos.Checked = 0 Then

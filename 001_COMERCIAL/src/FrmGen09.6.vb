@@ -3,8 +3,8 @@ Partial Public Class FrmGen09
 
     ''' <summary>
     ''' This runs on the UI thread after the background query finishes, so it may touch controls. If
-    ''' any named column is missing, the Catch shows the message and the later steps do not run,
-    ''' including unlocking the form.
+    ''' any named column is missing, the Catch shows the message and unlocks the form, and the later
+    ''' steps do not run.
     ''' </summary>
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         Try
@@ -120,6 +120,7 @@ Partial Public Class FrmGen09
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ICLSLlenaControl.BloqueaControl(Me, False)
         End Try
     End Sub
 

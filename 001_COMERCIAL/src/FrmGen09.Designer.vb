@@ -351,7 +351,7 @@ Partial Class FrmGen09
         Me.Panel1.BackgroundImage = Global.COMERCIAL.My.Resources.Resources.pestana
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Panel1.Controls.Add(Me.Label9)
-        Me.Panel1.Location = New System.Drawing.Point(-9999, 31)
+        Me.Panel1.Location = New System.Drawing.Point(0, 31)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(1097, 23)
         Me.Panel1.TabIndex = 40
@@ -376,7 +376,7 @@ Partial Class FrmGen09
         Me.Panel3.Controls.Add(Me.cmbProcesos)
         Me.Panel3.Controls.Add(Me.chkMuestraComp)
         Me.Panel3.Controls.Add(Me.chkTodosProcesos)
-        Me.Panel3.Location = New System.Drawing.Point(-9999, 54)
+        Me.Panel3.Location = New System.Drawing.Point(3, 54)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(753, 32)
         Me.Panel3.TabIndex = 121
@@ -389,7 +389,7 @@ Partial Class FrmGen09
         Me.Panel2.Controls.Add(Me.Label1)
         Me.Panel2.Controls.Add(Me.dtpFechaFinProd)
         Me.Panel2.Controls.Add(Me.dtpFechaIniProd)
-        Me.Panel2.Location = New System.Drawing.Point(-9999, 90)
+        Me.Panel2.Location = New System.Drawing.Point(3, 90)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(347, 45)
         Me.Panel2.TabIndex = 118
@@ -412,7 +412,7 @@ Partial Class FrmGen09
         Me.dgvReporteProd.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.dgvReporteProd.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvReporteProd.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.maquina, Me.molde, Me.nombreMolde, Me.codigo, Me.nombre, Me.cliente, Me.fecha_manto, Me.turno_manto, Me.ordenprod, Me.Serie, Me.totalprodpp, Me.salida_act, Me.proceso, Me.fecha_cli, Me.fecha_ent, Me.total_prod, Me.horas, Me.fecha_ini, Me.t_ini, Me.fecha_fin, Me.t_fin, Me.rh, Me.observa})
-        Me.dgvReporteProd.Location = New System.Drawing.Point(-9999, 139)
+        Me.dgvReporteProd.Location = New System.Drawing.Point(3, 139)
         Me.dgvReporteProd.Name = "dgvReporteProd"
         Me.dgvReporteProd.ReadOnly = True
         Me.dgvReporteProd.RowHeadersVisible = False
@@ -429,7 +429,7 @@ Partial Class FrmGen09
         Me.pnlMenu.Controls.Add(Me.lblTitulo)
         Me.pnlMenu.Controls.Add(Me.tstMenu)
         Me.pnlMenu.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.pnlMenu.Location = New System.Drawing.Point(-9999, 3)
+        Me.pnlMenu.Location = New System.Drawing.Point(1, 3)
         Me.pnlMenu.Name = "pnlMenu"
         Me.pnlMenu.Size = New System.Drawing.Size(1111, 22)
         Me.pnlMenu.TabIndex = 41
@@ -511,7 +511,7 @@ Partial Class FrmGen09
         Me.pnlMsg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pnlMsg.Controls.Add(Me.picMensajes)
         Me.pnlMsg.Controls.Add(Me.lblMensajes)
-        Me.pnlMsg.Location = New System.Drawing.Point(-9999, 567)
+        Me.pnlMsg.Location = New System.Drawing.Point(3, 567)
         Me.pnlMsg.Name = "pnlMsg"
         Me.pnlMsg.Size = New System.Drawing.Size(1103, 22)
         Me.pnlMsg.TabIndex = 42

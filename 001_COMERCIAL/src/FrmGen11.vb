@@ -146,10 +146,10 @@ Public Class FrmGen11
             ' nupCopias is hidden, so the designer value of 4 is used unless code changes it.
             Dim CantCopias As Integer = Convert.ToInt32(nupCopias.Value)
             If TxtProd.Text <> "" Then
-                ' With the default of 4 copies this loop runs three times, and a value of 0 or 1
-                ' skips it. Each pass opens its own Excel instance and saves under the same
-                ' day-based file name.
-                For index As Integer = 1 To (CantCopias - 1)
+                ' With the default of 4 copies this loop runs four times, and a value of 0
+                ' skips it. Each pass opens its own Excel instance and saves under a
+                ' day-based file name with the time and copy number.
+                For index As Integer = 1 To CantCopias
                     Dim rwCO As DtsReportes.dttReportesRow
                     rwCO = dts.dttReportes.NewdttReportesRow
                     rwCO.Col1 = Convert.ToString(TxtProd.Text) 'codigo
@@ -229,8 +229,8 @@ Public Class FrmGen11
 
 
                     ' Day and month are not zero-padded, so day 5 of month 3 gives "Etiqueta5-3-"
-                    ' plus the year. All labels printed on one day share this name.
-                    Dim fecha = "Etiqueta" & Now.Day & "-" & Now.Month & "-" & Now.Year
+                    ' plus the year. The time and the copy number keep each label's name apart.
+                    Dim fecha = "Etiqueta" & Now.Day & "-" & Now.Month & "-" & Now.Year & "_" & Now.ToString("HHmmssfff") & "_" & index
                     ' With alerts on, Excel asks before replacing an existing file of the same
                     ' name.
                     oApp.Application.DisplayAlerts = True
@@ -268,9 +268,8 @@ Public Class FrmGen11
 
             Dim MS As New MemoryStream
             pImagen.Save(MS, pImagen.RawFormat)
-            ' GetBuffer returns the stream's internal array, which can be longer than the bytes
-            ' written, so the result may end in extra zero bytes. A Nothing image returns Nothing.
-            RawData = MS.GetBuffer
+            ' ToArray returns only the bytes written. A Nothing image returns Nothing.
+            RawData = MS.ToArray
             MS.Close()
 
         End If
@@ -297,6 +296,9 @@ Public Class FrmGen11
 
                 If Buscacodprd = 0 Then
                     Call iclsLlenaControl.Mensaje(LblInfo, PictureBox2, "El código del Producto no existe", AsciiConverter.CODE_Enter)
+                    txtNomProd.Text = ""
+                    txtFactor.Text = ""
+                    idprod = Nothing
                     Exit Sub
                 Else
                     If sTipoSistema = "AdminPAQ" Then
@@ -331,24 +333,25 @@ Public Class FrmGen11
                 pnlArchivos.Visible = 1
                 ListView1.Items.Clear()
                 Dim dirInfo As New IO.DirectoryInfo(ruta)
-                If Directory.Exists("C:\Temporal") = 0 Then
-                    Directory.CreateDirectory("C:\Temporal")
+                Dim temporal As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+                If Directory.Exists(temporal) = 0 Then
+                    Directory.CreateDirectory(temporal)
                 End If
                 For Each archivoOrigen In dirInfo.GetFiles
-                    If archivoOrigen.Name.Contains("-") Then
+                    If archivoOrigen.Name.Contains("-") AndAlso archivoOrigen.Name.Contains("_") Then
                         ' A file named "ABC-1_plano.pdf" matches code "ABC-1", since only the part
-                        ' before the last "_" is compared. A name with "-" but no "_" makes
-                        ' Substring throw, and the Catch ends the scan.
+                        ' before the last "_" is compared. A name with "-" but no "_" is
+                        ' skipped.
                         If archivoOrigen.Name.Substring(0, archivoOrigen.Name.LastIndexOf("_")) = TxtProd.Text Then
-                            ' CopyTo without overwrite throws IOException when C:\Temporal already
-                            ' holds a file of that name.
-                            archivoOrigen.CopyTo("C:\Temporal\" + archivoOrigen.Name)
+                            ' The folder is new for each scan, so it holds no older file of
+                            ' that name.
+                            archivoOrigen.CopyTo(Path.Combine(temporal, archivoOrigen.Name))
                         End If
                     End If
                 Next
 
-                ' Every file in C:\Temporal is listed, not only the ones copied in this pass.
-                Dim dirInfof As New IO.DirectoryInfo("C:\Temporal")
+                ' Only the files copied in this pass are listed, since the folder is new.
+                Dim dirInfof As New IO.DirectoryInfo(temporal)
                 For Each archivo In dirInfof.GetFiles
                     Dim icono As Icon = System.Drawing.SystemIcons.WinLogo
                     Dim ElemenList As ListViewItem
@@ -365,7 +368,7 @@ Public Class FrmGen11
                 ' Shell returns without waiting, so the folder is removed after the icons are
                 ' read. The list keeps only names, and a double click opens the file from the
                 ' company folder.
-                Shell("cmd.exe /c rmdir /s /q C:\Temporal", vbHide)
+                Shell("cmd.exe /c rmdir /s /q """ & temporal & """", vbHide)
 
             End If
 
@@ -384,10 +387,10 @@ Public Class FrmGen11
         ' matches return 3.
         Dim rad As Integer = 1
         For Each archivo In dirInfof.GetFiles
-            If archivo.Name.Contains("-") Then
-                ' Substring uses 7 as the start and the index of the last "-" as the length. It
-                ' throws when the name is shorter than 7 plus that index.
-                Dim Resul As String = archivo.Name.Substring(7, archivo.Name.LastIndexOf("-"))
+            If archivo.Name.Contains("-") AndAlso archivo.Name.LastIndexOf("-") >= 7 Then
+                ' Substring uses 7 as the start and reads up to the last "-". Names whose last
+                ' "-" comes before position 7 are skipped.
+                Dim Resul As String = archivo.Name.Substring(7, archivo.Name.LastIndexOf("-") - 7)
                 If Resul = "Eti_" & TxtProd.Text Then
                     rad += 1
                 End If
@@ -403,6 +406,9 @@ Public Class FrmGen11
     Private Sub ListView1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles ListView1.MouseDoubleClick
         Try
             Dim pr As String = FrmPrincipal.PRutaEmpresa + "\Documentos\EstrucProducto\" + ListView1.SelectedItems(0).Text
+            If sTipoSistema = "LORLEREL I COMERCIAL" Then
+                pr = Application.StartupPath() + "\" + FrmPrincipal.PRutaEmpresa + "\Documentos\EstrucProducto\" + ListView1.SelectedItems(0).Text
+            End If
             System.Diagnostics.Process.Start(pr)
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -60,7 +60,7 @@ Public Class FrmGen13
 
             ' Machine and mould assignments are loaded once for every planned row. MoldeMaquina
             ' filters this table in memory.
-            dtMDMQ = ICLSDevuelveDts.DevuelveDTS("PP.IDENT, PP.IDPRODU01, PP.MAQUINA, MQ.NOMBRE, PP.MOLDE, MD.NOMBRE, MD.N_CAV",
+            dtMDMQ = ICLSDevuelveDts.DevuelveDTS("PP.IDENT, PP.IDPRODU01, PP.MAQUINA, MQ.NOMBRE, PP.MOLDE, MD.NOMBRE AS NOMBRE_MD, MD.N_CAV",
                                                  " PLANEA_PRODUCCION PP INNER JOIN MAQUINAS MQ ON PP.MAQUINA=MQ.CLAVE INNER JOIN  MOLDES MD ON PP.MOLDE=MD.CODIGO_M",
                                                  "",
                                                  Auxiliar).Tables(0)
@@ -77,21 +77,23 @@ Public Class FrmGen13
 
     Private Sub BackgroundWorker2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         Try
+            Fecha = Nothing
+            dtÓrdenesProd = dtÓrdenesProd.Clone
             If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
                 dtÓrdenesProd = ICLSDevuelveDts.DevuelveDTS(" M5.CCODIGOP01 AS Codigo, PP.CNOMBREP01 AS Nombre, PP.FINICIAL AS FechaI, PP.TINICIAL AS TurnoI, PP.FFINAL AS FechaF, PP.TFINAL AS TurnoF, PP.IDENT as ident, M5.CIDPRODU01  as cidprodu01, PP.sufijo SUFIJO",
                                                             " PLANEA_PRODUCCION PP INNER JOIN MGW10005 M5 ON PP.IDPRODU01=M5.CIDPRODU01 ",
-                                                            " WHERE PP.ORDEN=" & CLng(txtPedido.Text.Trim).ToString & " AND PP.SECCION<=2 AND FOLIO='" & sFolio.Replace("'", "''") & "' ORDER BY PP.sufijo ASC",
+                                                            " WHERE PP.ORDEN=" & CLng(CStr(e.Argument)).ToString & " AND PP.SECCION<=2 AND FOLIO='" & sFolio.Replace("'", "''") & "' ORDER BY PP.sufijo ASC",
                                                             Unidades_Producción).Tables(0)
             Else
 
                 dtÓrdenesProd = ICLSDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO AS Codigo,PP.CNOMBREP01 AS Nombre,PP.FINICIAL AS FechaI, PP.TINICIAL AS TurnoI,PP.FFINAL AS FechaF,PP.TFINAL AS TurnoF,PP.IDENT as ident,M5.CIDPRODUCTO as cidprodu01, PP.sufijo SUFIJO",
                                                                 "PLANEA_PRODUCCION PP INNER JOIN admProductos M5 ON PP.IDPRODU01=M5.CIDPRODUCTO",
-                                                                "WHERE PP.ORDEN=" & CLng(txtPedido.Text.Trim).ToString & " AND PP.SECCION<=2 AND FOLIO='" & sFolio.Replace("'", "''") & "' ORDER BY PP.sufijo ASC",
+                                                                "WHERE PP.ORDEN=" & CLng(CStr(e.Argument)).ToString & " AND PP.SECCION<=2 AND FOLIO='" & sFolio.Replace("'", "''") & "' ORDER BY PP.sufijo ASC",
                                                                 CALENDARIO1).Tables(0)
             End If
 
             ' CPRODUCTO is set from the selected product before this worker is started.
-            Fecha = CType(ICLSDevuelveDts.DevuelveValor(" CFECHAEX01 ", " PLANEA_PRODUCCION ", " WHERE IDPRODU01=" & CPRODUCTO, "S"), Date)
+            Fecha = CType(ICLSDevuelveDts.DevuelveValor(" CFECHAEX01 ", " PLANEA_PRODUCCION ", " WHERE IDPRODU01=" & CPRODUCTO & " AND ORDEN=" & CLng(CStr(e.Argument)).ToString & " AND FOLIO='" & sFolio.Replace("'", "''") & "'", "S"), Date)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -180,7 +182,7 @@ Public Class FrmGen13
                 If rows.Count > 0 Then
 
                     txtoperacion.Text = rows(0).Item("molde").ToString.Trim
-                    txtoper.Text = rows(0).Item("nombre").ToString.Trim & "-->Unidades de Procucción  " & rows(0).Item("n_cav").ToString.Trim
+                    txtoper.Text = rows(0).Item("nombre_md").ToString.Trim & "-->Unidades de Procucción  " & rows(0).Item("n_cav").ToString.Trim
                     txtcentrot.Text = rows(0).Item("maquina").ToString.Trim
                     txtcentro.Text = rows(0).Item("nombre").ToString.Trim
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El producto se encuentra asignado", 3)
@@ -256,12 +258,12 @@ Public Class FrmGen13
             If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
                 dtOrdenProd = ICLSDevuelveDts.DevuelveDTS(" idprodu01, LTRIM(CCODIGOP01)+ LTRIM(folio)  as producto ",
                                                           " mgw10005 m5 INNER JOIN planea_produccion pp ON m5.CIDPRODU01=pp.idprodu01 ",
-                                                          " WHERE  pp.padre='0' AND pp.orden=" & CLng(txtPedido.Text.Trim).ToString,
+                                                          " WHERE  pp.padre='0' AND pp.orden=" & CLng(CStr(e.Argument)).ToString,
                                                           Calendario_Prod).Tables(0)
             Else
                 dtOrdenProd = ICLSDevuelveDts.DevuelveDTS(" DISTINCT idprodu01, LTRIM(m5.CCODIGOPRODUCTO)+ LTRIM(folio)  as producto, folio ",
                                                           " admProductos m5 INNER JOIN planea_produccion pp ON m5.CIDPRODUCTO=pp.idprodu01 ",
-                                                          " WHERE  pp.padre='0' AND pp.orden=" & CLng(txtPedido.Text.Trim).ToString,
+                                                          " WHERE  pp.padre='0' AND pp.orden=" & CLng(CStr(e.Argument)).ToString,
                                                           CALENDARIO1).Tables(0)
             End If
         Catch ex As Exception
@@ -338,7 +340,7 @@ Public Class FrmGen13
                 If txtPedido.Text > "" Or txtPedido.Text <> Nothing Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 9)
                     ICLSLlenaControl.BloqueaControl(Me, True)
-                    Me.BackgroundWorker1.RunWorkerAsync()
+                    Me.BackgroundWorker1.RunWorkerAsync(txtPedido.Text.Trim)
                 End If
             End If
         Catch ex As Exception
@@ -380,7 +382,7 @@ Public Class FrmGen13
                     ' The folio is the chosen row's own, whatever its length (the shown text is code followed by folio).
                     sFolio = CType(cbOrdenProd.SelectedItem, DataRowView)("folio").ToString.Trim
 
-                    Me.BackgroundWorker2.RunWorkerAsync()
+                    Me.BackgroundWorker2.RunWorkerAsync(txtPedido.Text.Trim)
                 Else
                     If txtPedido.Text = "" And cbOrdenProd.Items.Count > 0 Then
                         ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Escriba la orden de produccion y seleccione el producto", 6)

@@ -3,6 +3,7 @@ Partial Public Class FrmGen22
 
     Private Sub ToolStripButton14_Click(sender As Object, e As EventArgs) Handles ToolStripButton14.Click
         Dim iint As Integer
+        Dim cierraPanel As Boolean = rdbSemana.Checked
 
         If Len(txtPwd.Text) > 0 Then
             ' Result 0 means authorized, 1 means no privileges, and any other value means a wrong
@@ -23,20 +24,25 @@ Partial Public Class FrmGen22
                     If Len(txtFolCerr.Text) > 0 Then
                         If MsgBox("Realmente deseas abrir el folio seleccionado", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                             Dim folio As Long
-                            ' A non-numeric folio changes nothing, yet the panel still closes
+                            ' A non-numeric folio changes nothing, and the panel stays open
                             ' below.
                             If Long.TryParse(txtFolCerr.Text, folio) Then
                                 iClsManttoTablas.operacion("update tblcapturaoper set idmolde=1 where folio=" & folio)
+                                cierraPanel = True
                             End If
+                        Else
+                            cierraPanel = True
                         End If
                     Else
                         MsgBox("Introduce el folio", MsgBoxStyle.OkCancel)
                     End If
                 End If
 
-                pnlCerrar.Visible = False
-                grbEncabezado.Enabled = True
-                tstMenu.Enabled = True
+                If cierraPanel Then
+                    pnlCerrar.Visible = False
+                    grbEncabezado.Enabled = True
+                    tstMenu.Enabled = True
+                End If
             ElseIf iint = 1 Then
                 iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "El usuario no tiene privilegios para realizar esta operación", vbMsgBoxHelp)
                 PicMsg.Focus()
@@ -68,9 +74,9 @@ Partial Public Class FrmGen22
         ' estado "F" counts as a closed week.
         If iCLSdevuelveDts.DevuelveValor("estado", "tblcalendario", "where CONVERT(date,diafin,103)>=CONVERT (date, '" & dtpFechaProd.Value.ToString("dd/MM/yyyy") & "',103) and convert(date,diaini,103) <= CONVERT(date,'" & dtpFechaProd.Value.ToString("dd/MM/yyyy") & "',103)", "S").Trim() = "F" Then
             MsgBox("Esta fecha se encuentra en periodo de semana cerrada, Favor de abrir la semana para poder utilizar esta fecha")
-            ' Writes sFechaLab back into the grid's current cell, not into the picker. A current
-            ' cell must exist.
-            dgvAsignacion.Item(dgvAsignacion.CurrentCell.ColumnIndex, dgvAsignacion.CurrentCell.RowIndex).Value = sFechaLab
+            ' Writes sFechaLab back into the grid's current cell, not into the picker. Skipped when
+            ' no current cell exists.
+            If dgvAsignacion.CurrentCell IsNot Nothing Then dgvAsignacion.Item(dgvAsignacion.CurrentCell.ColumnIndex, dgvAsignacion.CurrentCell.RowIndex).Value = sFechaLab
         End If
     End Sub
 End Class

@@ -745,7 +745,7 @@ Partial Class FrmGen28
         'cmbFolioFin
         '
         Me.cmbFolioFin.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
-        Me.cmbFolioFin.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.FileSystem
+        Me.cmbFolioFin.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.cmbFolioFin.DisplayMember = "folio"
         Me.cmbFolioFin.Enabled = False
         Me.cmbFolioFin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

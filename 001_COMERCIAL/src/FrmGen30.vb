@@ -21,6 +21,7 @@ Public Class FrmGen30
 
         ' No Try here, so a missing or locked version.txt makes Load fail.
         Dim objReader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(sDirActual & "\version.txt")
+        Try
 
         Dim sLine As String = ""
         Dim contador As Integer = 0
@@ -81,7 +82,7 @@ Public Class FrmGen30
 
                     End If
                     contador = contador + 1
-                ElseIf sLine.Substring(1, 1) = "-" Then
+                ElseIf sLine.Length > 1 AndAlso sLine.Substring(1, 1) = "-" Then
                     ' Lines whose second character is "-" become notes; other lines are ignored.
                     variableCaja = variableCaja & sLine & vbCr
                 End If
@@ -100,7 +101,9 @@ Public Class FrmGen30
         Next
 
 
+        Finally
         objReader.Close()
+        End Try
 
 
     End Sub
@@ -130,7 +133,7 @@ Public Class FrmGen30
             objReader.WriteLine("ver " & sVersion)
 
 
-            Dim contador As Integer = 2
+            Dim contador As Integer = 0
 
             Do
                 If a(contador).Visible = True Then

@@ -54,7 +54,7 @@ Public Class FrmIng02
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & Clave & "' AND BETWEEN({^" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "},Finicial,Ffinal)")
                 Else
-                    Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & Clave & "' AND Finicial='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "' or Ffinal='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "'")
+                    Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & Clave & "' AND (Finicial<='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "' and Ffinal>='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "')")
                 End If
 
                 If Band = 1 Then
@@ -87,9 +87,9 @@ Public Class FrmIng02
                     clave = DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value.ToString.Trim
 
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & iclsManttoTablas.clave & "' AND BETWEEN({^" & iclsLlenaControl.FechaServer.ToString("yyyy-MM-dd") & "},Finicial,Ffinal)")
+                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & clave & "' AND BETWEEN({^" & iclsLlenaControl.FechaServer.ToString("yyyy-MM-dd") & "},Finicial,Ffinal)")
                     Else
-                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & iclsManttoTablas.clave & "' AND (Finicial>='" & iclsLlenaControl.FechaServer.ToString("yyyyMMdd") & "' and Ffinal<='" & iclsLlenaControl.FechaServer.ToString("yyyyMMdd") & "')")
+                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & clave & "' AND (Finicial<='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "' and Ffinal>='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "')")
                     End If
 
                     If Band = 1 Then
@@ -119,11 +119,11 @@ Public Class FrmIng02
         Try
             If operacion = "alta" Then
                 If TxtClave.Text.Trim > "" Then
-                    If ICLSdevuelveDts.DevuelveValor("*", "Maquinas", "WHERE clave ='" & TxtClave.Text & "'", "S") = "NULL" Then
+                    If ICLSdevuelveDts.DevuelveValor("*", "Maquinas", "WHERE clave ='" & TxtClave.Text.Replace("'", "''") & "'", "S") = "NULL" Then
                         iclsManttoTablas.clave = TxtClave.Text
                         iclsManttoTablas.nombre = TxtNombre.Text
 
-                        iclsManttoTablas.operacion("INSERT INTO maquinas (clave,nombre,consumo_kw,precio_kw,linea,estado) VALUES ('" & iclsManttoTablas.clave & "','" & iclsManttoTablas.nombre & "',0,0,0,0)")
+                        iclsManttoTablas.operacion("INSERT INTO maquinas (clave,nombre,consumo_kw,precio_kw,linea,estado) VALUES ('" & iclsManttoTablas.clave.Replace("'", "''") & "','" & iclsManttoTablas.nombre.Replace("'", "''") & "',0,0,0,0)")
                         llenagrid()
 
                         iclsLlenaControl.limpiarControl(Me, True)
@@ -137,7 +137,7 @@ Public Class FrmIng02
                     imgInfo.Focus()
                 End If
             ElseIf operacion = "modificacion" Then
-                iclsManttoTablas.operacion("UPDATE maquinas SET nombre='" & TxtNombre.Text & "',consumo_kw=0 ,precio_kw= 0 ,linea=0 WHERE clave = '" & TxtClave.Text & "'")
+                iclsManttoTablas.operacion("UPDATE maquinas SET nombre='" & TxtNombre.Text.Replace("'", "''") & "',consumo_kw=0 ,precio_kw= 0 ,linea=0 WHERE clave = '" & TxtClave.Text.Replace("'", "''") & "'")
                 llenagrid()
             End If
         Catch ex As Exception
@@ -197,7 +197,7 @@ Public Class FrmIng02
     End Sub
     Private Sub FrmIng02_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            If TxtNombre.Text <> DgvMaquinas.Item("Column2", DgvMaquinas.CurrentRow.Index).Value.ToString.Trim Then
+            If DgvMaquinas.CurrentRow IsNot Nothing AndAlso TxtNombre.Text <> DgvMaquinas.Item("Column2", DgvMaquinas.CurrentRow.Index).Value.ToString.Trim Then
                 If MsgBox("Deseas salir del módulo sin guardar cambios", vbYesNo + MsgBoxStyle.MsgBoxSetForeground, Nothing) = vbNo Then
                     e.Cancel = True
                     Exit Sub

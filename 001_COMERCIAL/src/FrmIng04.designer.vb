@@ -458,7 +458,7 @@ Partial Class FrmIng04
         Me.LblInfo.BackColor = System.Drawing.Color.Transparent
         Me.LblInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblInfo.ForeColor = System.Drawing.Color.Tomato
-        Me.LblInfo.Location = New System.Drawing.Point(540, 276)
+        Me.LblInfo.Location = New System.Drawing.Point(24, 7)
         Me.LblInfo.Name = "LblInfo"
         Me.LblInfo.Size = New System.Drawing.Size(11, 15)
         Me.LblInfo.TabIndex = 120

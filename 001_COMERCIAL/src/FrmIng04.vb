@@ -135,6 +135,7 @@ Public Class FrmIng04
     End Sub
 
     Private Sub elimina()
+        If DgvGrupo.CurrentRow Is Nothing OrElse DgvGrupo.CurrentRow.IsNewRow Then Exit Sub
         If MsgBox("Desea eliminar la celda seleccionada", vbSystemModal + vbYesNo, "LORLEREL i® Producción") = vbYes Then
 
             Dim Encontrado As Boolean

@@ -135,9 +135,9 @@ Public Class FrmIng05
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         ' IDpro goes into the SQL unquoted, so it must hold a numeric id. The
                         ' txtNomProducto check above ensures a product lookup has already set it.
-                        DSMoldes = ICLSDevuelveDts.DevuelveDTS("DISTINC M.nombre AS nombre, M.proceso AS MOLid", "moldes M INNER JOIN estruc_producto EP ON M.id_molde = EP.id_molde AND EP.idprodu01 = " & IDpro, "WHERE M.codigo_m = '" & Replace(txtCMolde.Text, "'", "''") & "' AND M.estado = 1 OR M.estado = 3", 0)
+                        DSMoldes = ICLSDevuelveDts.DevuelveDTS("DISTINC M.nombre AS nombre, M.proceso AS MOLid", "moldes M INNER JOIN estruc_producto EP ON M.id_molde = EP.id_molde AND EP.idprodu01 = " & IDpro, "WHERE M.codigo_m = '" & Replace(txtCMolde.Text, "'", "''") & "' AND (M.estado = 1 OR M.estado = 3)", 0)
                     Else
-                        DSMoldes = ICLSDevuelveDts.DevuelveDTS("DISTINCT M.nombre AS nombre, M.proceso AS MOLid", "moldes M INNER JOIN estruc_producto EP ON M.id_molde = EP.id_molde AND EP.idprodu01 = " & IDpro, "WHERE M.codigo_m = '" & Replace(txtCMolde.Text, "'", "''") & "' AND M.estado = 1 OR M.estado = 3", 0)
+                        DSMoldes = ICLSDevuelveDts.DevuelveDTS("DISTINCT M.nombre AS nombre, M.proceso AS MOLid", "moldes M INNER JOIN estruc_producto EP ON M.id_molde = EP.id_molde AND EP.idprodu01 = " & IDpro, "WHERE M.codigo_m = '" & Replace(txtCMolde.Text, "'", "''") & "' AND (M.estado = 1 OR M.estado = 3)", 0)
                     End If
 
                     If DSMoldes.Tables(0).Rows.Count > 0 Then
@@ -658,7 +658,8 @@ Public Class FrmIng05
         Try
             ' Only rows with ftrabajo = 1 take part. Rows stored with other ftrabajo values keep
             ' whatever nivel_maq they already have.
-            ds = ICLSDevuelveDts.DevuelveDTS("*", "moldes_maquina ", "WHERE idprodu01 = " & producto & " AND cve_molde = " & molde & " AND ftrabajo = 1", 0)
+            Dim sF_trab As String = IIf(OdbConnection.sTipoSistema = "AdminPAQ", ".T.", "1")
+            ds = ICLSDevuelveDts.DevuelveDTS("*", "moldes_maquina ", "WHERE idprodu01 = " & producto & " AND cve_molde = " & molde & " AND ftrabajo = " & sF_trab, 0)
             If ds.Tables(0).Rows.Count > 0 Then
                 For Each row As Data.DataRow In ds.Tables(0).Rows 'se dejan en 0 todos los valores de nivel_maq para reordenar por p_hora
                     row("nivel_maq") = 0
@@ -707,7 +708,7 @@ Public Class FrmIng05
                     End If
                     ' Each row is matched on product, mold, machine, l_ensamble and ftrabajo, so a
                     ' row whose l_ensamble differs gets its own level.
-                    Call ICLSManttoTablas.operacion("UPDATE moldes_maquina SET nivel_maq = " & row("nivel_maq") & " WHERE idprodu01 = " & row("idprodu01") & " AND cve_molde = " & row("cve_molde") & " AND cve_maq = '" & Replace(Trim(row("cve_maq")), "'", "''") & "'" & " AND l_ensamble = " & sL_ensam & " AND ftrabajo = 1")
+                    Call ICLSManttoTablas.operacion("UPDATE moldes_maquina SET nivel_maq = " & row("nivel_maq") & " WHERE idprodu01 = " & row("idprodu01") & " AND cve_molde = " & row("cve_molde") & " AND cve_maq = '" & Replace(Trim(row("cve_maq")), "'", "''") & "'" & " AND l_ensamble = " & sL_ensam & " AND ftrabajo = " & sF_trab)
                 Next
             End If
         Catch ex As Exception

@@ -31,7 +31,7 @@ Partial Public Class FrmIng13
 
                         ' Rows marked PROD-1 or PROD-2 are extra expenses, so their code, name and
                         ' unit come from tblgextras rather than the product table.
-                        If dttEstrucProducto(i).Item("CPRODUCTO").ToString.Trim = "PROD-1" Or dttEstrucProducto(i).Item("IDEXTRA").ToString.Trim = "PROD-2" Then
+                        If dttEstrucProducto(i).Item("CPRODUCTO").ToString.Trim = "PROD-1" Or dttEstrucProducto(i).Item("CEXTRAID").ToString.Trim = "PROD-2" Then
 
                             sCodigoExtra = ICLSDevuelveDts.DevuelveValor("codgtoext", "tblgextras", "WHERE idgtoext=" & dttEstrucProducto(i).Item("idprecio"), "S")
                             sNomExtra = ICLSDevuelveDts.DevuelveValor("nomgtoext", "tblgextras", "WHERE idgtoext=" & dttEstrucProducto(i).Item("CEXTRAID"), "S")
@@ -78,7 +78,7 @@ Partial Public Class FrmIng13
                             ' the grid.
                             sImporteExtra = ""
                             sIdUniDestino = ICLSDevuelveDts.DevuelveValor("er.ComboID", "engRefCombo er inner join orgProduct op on er.ItemValue = op.Unit", "WHERE op.ProductID=" & dttEstrucProducto(i).Item("IDSUBTIPO"), "S").Trim
-                            sFactor = ICLSDevuelveDts.DevuelveValor("FactConv", "orgProduct LEFT JOIN UNIDAD_CONVERSION ON orgProduct.ProductID=UNIDAD_CONVERSION.CIDPRODU01", " Where ProductTypeID=2 and DiscontinuedOn is null or DiscontinuedOn > GETDATE() and ProductID=" & dttEstrucProducto(i).Item("IDSUBTIPO"), "S").Trim
+                            sFactor = ICLSDevuelveDts.DevuelveValor("FactConv", "orgProduct LEFT JOIN UNIDAD_CONVERSION ON orgProduct.ProductID=UNIDAD_CONVERSION.CIDPRODU01", " Where ProductTypeID=2 and (DiscontinuedOn is null or DiscontinuedOn > GETDATE()) and ProductID=" & dttEstrucProducto(i).Item("IDSUBTIPO"), "S").Trim
                         End If
                     End If
                     Dim dCosto As Double = 0
@@ -110,7 +110,7 @@ Partial Public Class FrmIng13
                         ' Only AdminPAQ uses mgw10026; the other two systems both read
                         ' admUnidadesMedidaPeso here.
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sdestino = ICLSDevuelveDts.DevuelveValor("um.CABREVIA01", "mgw10026 um inner join unidad_conversion uc on uc.uidestruc = um.CIDUNIDAD", "where uc.cidprodu01 = " & dttEstrucProducto(i).Item("cidunidadbase").ToString.Trim, "S")
+                            sdestino = ICLSDevuelveDts.DevuelveValor("um.CABREVIA01", "mgw10026 um inner join unidad_conversion uc on uc.uidestruc = um.CIDUNIDAD", "where uc.cidprodu01 = " & dttEstrucProducto(i).Item("PRODUCTOID").ToString.Trim, "S")
                         Else
                             sdestino = ICLSDevuelveDts.DevuelveValor("um.CABREVIATURA", "admUnidadesMedidaPeso um inner join unidad_conversion uc on uc.uidestruc = um.CIDUNIDAD", "where uc.cidprodu01 = " & dttEstrucProducto(i).Item("PRODUCTOID").ToString.Trim, "S")
                         End If

@@ -58,7 +58,7 @@ Partial Public Class FrmIng13
         End If
 
         'Genera las filas para exportar al Excel
-        For i As Integer = 1 To Me.tgvListaMat.Rows.Count - 7
+        For i As Integer = 1 To Me.tgvListaMat.Rows.Count - 1
 
             ' Values must follow the column order of grdExplosion, and cProce fills both of the
             ' first two columns. The requirement has no leading zero, parentheses or grouping, so

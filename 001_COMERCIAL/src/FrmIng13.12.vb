@@ -122,7 +122,7 @@ Partial Public Class FrmIng13
                         Dim iPadre As Integer = iFila
                         ' Substitutes are the consecutive Azure rows directly after the parent;
                         ' the walk stops at the first other row or at the end of the grid.
-                        Do While tgvListaMat.Rows(iHijo).DefaultCellStyle.BackColor = Color.Azure
+                        Do While iHijo <= tgvListaMat.Rows.Count - 1 AndAlso tgvListaMat.Rows(iHijo).DefaultCellStyle.BackColor = Color.Azure
                             If tgvListaMat(10, iHijo).Value = 1 Then
                                 iBandera = 1
                             End If

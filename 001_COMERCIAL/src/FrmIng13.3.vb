@@ -134,6 +134,8 @@ Partial Public Class FrmIng13
         ' With fewer than five matching rows, the last row read fills the name and id. Five or
         ' more clear the name, so the LostFocus handler reports the record as not found.
         If dtt.Rows.Count < 5 Then
+            txtNombreP.Text = ""
+            txtIdProd.Text = ""
             For Each dtr In dtt.Rows
                 If sTipoSistema = "AdminPAQ" Then
                     txtNombreP.Text = dtr.Item("Cnombrep01")
@@ -204,7 +206,7 @@ Partial Public Class FrmIng13
                 Else
                     If CDbl(ICLSDevuelveDts.DevuelveValor("count(idprodu01)", "estruc_producto EP inner join admProductos M5 on EP.idprodu01=M5.CIDPRODUCTO", "where CCODIGOPRODUCTO='" & Replace(txtCodigoP.Text, "'", "''") & "' and padre='0'", "I")) > 1 Then
                         pnlEstructura.Location = New Point(26, 117)
-                        pnlEstructura.Visible = FALSE_
+                        pnlEstructura.Visible = True
                         pnlBuscaProd.Enabled = False
                         pnlMenu.Enabled = False
                         tgvListaMat.Enabled = FALSE_

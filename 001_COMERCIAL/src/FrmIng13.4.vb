@@ -174,7 +174,7 @@ Partial Public Class FrmIng13
                         If RsTemp.Rows.Count > 0 Then
                             For p = 0 To RsTemp.Rows.Count - 1
                                 Dim q As Integer
-                                For q = tgvListaMat.Rows.Count - 1 To q = contprocesos Step -1
+                                For q = tgvListaMat.Rows.Count - 1 To contprocesos Step -1
                                     If q >= 0 Then
                                         If RsTemp(p).Item(0) = tgvListaMat.Item("cCodProd", q).Value Then
                                             DblTotUnit = DblTotUnit + tgvListaMat.Item("cCostoUni", q).Value

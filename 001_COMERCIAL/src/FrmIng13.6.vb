@@ -129,7 +129,7 @@ Partial Public Class FrmIng13
                     Else
                         ' Both non-AdminPAQ back ends run this same expression against
                         ' admProductos. It yields 0 when the units match.
-                        UniFactor = ICLSDevuelveDts.DevuelveValor("case when (unidad<>CIDUNIDADBASE) then (select FactConv from unidad_conversion where idprodu01=EP.idprodu01) else 0 end", "estruc_producto EP inner join admProductos M05 on EP.idprodu01=M05.CIDPRODUCTO", "where idprodu01=" & DtsEstruct(i)("cidproducto").ToString.Trim & " and padre='0'", "I")
+                        UniFactor = ICLSDevuelveDts.DevuelveValor("case when (unidad<>CIDUNIDADBASE) then (select FactConv from unidad_conversion where cidprodu01=EP.idprodu01) else 0 end", "estruc_producto EP inner join admProductos M05 on EP.idprodu01=M05.CIDPRODUCTO", "where idprodu01=" & DtsEstruct(i)("cidproducto").ToString.Trim & " and padre='0'", "I")
                     End If
 
                     ' A factor of 0 means no conversion, so one unit of the component is counted
@@ -164,7 +164,11 @@ Partial Public Class FrmIng13
                     row.DefaultCellStyle.BackColor = Color.LightSteelBlue
                     row.DefaultCellStyle.ForeColor = Color.Blue
                     row.DefaultCellStyle.Font = fuente_negrita
-                    sImagen = DtsEstruct.Rows(i)(13).ToString.Trim
+                    If DtsEstruct.Columns.Count > 13 Then
+                        sImagen = DtsEstruct.Rows(i)(13).ToString.Trim
+                    Else
+                        sImagen = ""
+                    End If
                     If sImagen = "" Then
                         iImagen = 12
                     Else

@@ -3,6 +3,8 @@ Imports AdvancedDataGridView
 Partial Public Class FrmIng13
     Inherits Form
 #Region "Variables a usar en toda la forma"
+    ' Cost of the components of the level expanded last by recursiveHijo.
+    Private dCostoCompHijos As Double
     ''' <summary>
     ''' Expands the components whose padre is codigoP into child nodes of nodoP and into rows of
     ''' resultado. It calls itself for every sub-assembly (comp_mt 1, 2 or 4), so the tree depth
@@ -21,6 +23,7 @@ Partial Public Class FrmIng13
         fuenteDR = New Font(tgvListaMat.DefaultCellStyle.Font, FontStyle.Regular)
         Dim dCostoCompHijo As Double
         Dim dCostoCompNodo As Double = 0
+        Dim dCostoCompSumado As Double = 0
         Dim codigo As String
 
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -150,6 +153,7 @@ Partial Public Class FrmIng13
             ' below.
             If ds(iCan).Item("nombreproc").ToString.Trim = "COM-2" Or ds(iCan).Item("nombreproc").ToString.Trim = "PROD-2" Then
                 iCan1 = 1
+                codigo = ds(iCan)("codigo").ToString.Trim
                 GoTo recol
             End If
 
@@ -225,7 +229,7 @@ recol:
             iRen = iRen + 1
 
             If ds.Rows(iCan).Item("comp_mt").ToString.Trim = "4" Or ds.Rows(iCan).Item("comp_mt").ToString.Trim = "2" Or ds.Rows(iCan).Item("comp_mt").ToString.Trim = "1" Then
-                dCanPadre = iCan1
+                Dim dCanHijo As Double = iCan1
                 ' The recursion uses the sub-assembly's own optimal top-level structure
                 ' (padre='0', N_Optimo=1), not the codigo of this row.
                 codigo = ICLSDevuelveDts.DevuelveValor("codigo", "ESTRUC_PRODUCTO", "WHERE Idprodu01=" & Trim(ds.Rows(iCan)("cidproducto")) & " and N_Optimo=1  and padre='0'", "S").Trim
@@ -233,12 +237,14 @@ recol:
                 iRenPadre = iRen - 1
                 Dim ccodP As String
                 ccodP = ds.Rows(iCan).Item("ccodigoprod").ToString.Trim
-                recursiveHijo(codigo, ccodP, dCanPadre, nodo)
-                tgvListaMat.Item(5, iRenPadre).Value = FormatNumber(dCostoCompNodo, OdbConnection.iDecimalesUnidades)
+                recursiveHijo(codigo, ccodP, dCanHijo, nodo)
+                tgvListaMat.Item(5, iRenPadre).Value = FormatNumber(dCostoCompHijos, OdbConnection.iDecimalesUnidades)
                 ' dCostoComp accumulates across all levels of the expansion.
-                dCostoComp = dCostoComp + dCostoCompNodo
+                dCostoComp = dCostoComp + dCostoCompNodo - dCostoCompSumado
+                dCostoCompSumado = dCostoCompNodo
             End If
         Next
+        dCostoCompHijos = dCostoCompNodo
     End Sub
 
 #End Region

@@ -17,9 +17,9 @@ Partial Public Class FrmIng13
 
         Try
 
-            ' With no rows, the loop and sort are skipped, but the status message and control call
-            ' below still run.
-            If dttEstrucProducto.Rows.Count - 1 >= 0 Then
+            ' With no rows, or when the numbering in DoWork failed, the loop and sort are skipped, but
+            ' the status message and control call below still run.
+            If e.Error Is Nothing AndAlso dttEstrucProducto.Rows.Count - 1 >= 0 Then
 
                 For i As Integer = 0 To dttEstrucProducto.Rows.Count - 1
 

@@ -152,9 +152,10 @@ Partial Public Class FrmIng13
                 End If
             Next
         Catch ex As Exception
-            ' The exception is caught here, so RunWorkerCompleted sees no error in e.Error. Any
+            ' The exception is shown and then thrown again, so RunWorkerCompleted sees it in e.Error. Any
             ' rows numbered before the failure keep their new IDENT.
             MessageBox.Show(ex.Message)
+            Throw
         End Try
     End Sub
 

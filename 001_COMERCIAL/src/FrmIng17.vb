@@ -235,7 +235,7 @@ Public Class FrmIng17
 					'Se verifica que el registro no exista
 					valoresCar = valoresCar & "-" & DgvValores.Item(x, DgvValores.CurrentRow.Index).Value
 
-					EsElementoCarac = ColumHeader(colini, 1)
+					EsElementoCarac = ColumHeader(x - colfin, 1)
 
 					' Appends "idcaract-idvalor," for each filled value, e.g. "4-17,9-2,".
 					' tsbGuardar stores this list for the product.
@@ -336,7 +336,7 @@ Public Class FrmIng17
 
 					For i As Integer = 0 To DgvValores.RowCount - 1
 						Dim codigoModelo As String = Mid(DgvValores.Item(0, i).Value, 1, DgvValores.Item(0, i).Value.ToString.LastIndexOf("-") + 1)
-						If i + 1 < 9 Then
+						If i < 9 Then
 							codigoModelo = codigoModelo & "0" & i + 1
 						Else
 							codigoModelo = codigoModelo & i + 1
@@ -439,10 +439,10 @@ Public Class FrmIng17
 			For a As Integer = 0 To regTable.Rows.Count - 1
 				Dim entrada As String = regTable(a).Item(0).ToString.Trim
 
-				Dim separador() As String = entrada.Split(CChar("-"))
+				Dim separador() As String = entrada.Split(CChar(","))
 				ultValRegistro = separador.Length - 1
 
-				ReDim ColumHeader(ultValRegistro + 2, 1)
+				If a = 0 Then ReDim ColumHeader(ultValRegistro - 1, 1)
 
 
 				If a = 0 Then
@@ -480,7 +480,7 @@ Public Class FrmIng17
 						contlimit = contlimit + dtstemp.Rows.Count
 
 						ColumHeader(iValores, 0) = contlimit
-						ColumHeader(iValores, 1) = DgvCaracteristicas.Item("Ccodigo", renglones).Value
+						ColumHeader(iValores, 1) = CInt(caracteristicaGrid)
 						'Se ponen las caracteristicas en el grid
 						For Each registro As DataRow In dtstemp.Rows
 
@@ -560,13 +560,13 @@ Public Class FrmIng17
 				Dim listaCarac As String = long_ListCarac
 
 				'desplegando codigo del modelo Y datos caracristicos en el dataGrid
-				Dim carac() As String = long_ListCarac.Split(CChar("-"))
+				Dim carac() As String = long_ListCarac.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
 
-				For m As Integer = 3 To DgvValores.ColumnCount - (ultValRegistro + 4)
+				For m As Integer = 1 To DgvValores.ColumnCount - (ultValRegistro + 3)
 					DgvValores.Item(m, a).Value = New Bitmap(My.Resources.nada)
 				Next
 
-				Dim ini As Integer = 5
+				Dim ini As Integer = 1
 				Dim lim As Integer = DgvValores.ColumnCount - (ultValRegistro + 3)
 
 				For j As Integer = 0 To carac.Length - 1
@@ -574,7 +574,7 @@ Public Class FrmIng17
 
 					Dim campotemp As String = Mid(carac(j), 1, carac(j).LastIndexOf("-"))
 
-					For k As Integer = 1 To DgvValores.ColumnCount - 5
+					For k As Integer = 1 To lim
 
 						Dim campoAux As String = DgvValores.Columns(k).HeaderText
 						Dim String_caracteristicaTemp As String = iclsDevuelveDts.DevuelveValor("Descripcor", "tksvalorcaracteristicas",
@@ -638,7 +638,7 @@ Public Class FrmIng17
 				Next
 
 				Dim j As Integer = 1
-				For i As Integer = DgvValores.ColumnCount - ((ColumHeader.Length / 2) + 1) To DgvValores.ColumnCount - 3
+				For i As Integer = DgvValores.ColumnCount - ((ColumHeader.Length / 2) + 2) To DgvValores.ColumnCount - 3
 					Dim valorCelda As String = DgvValores.Item(i, DgvValores.RowCount - 1).Value
 					' A new row is added only once the last row has a value in each checked
 					' column. j follows the matching header column for the message.
@@ -655,7 +655,7 @@ Public Class FrmIng17
 
 
 			' The new row's image cells start blank, so every value shows as unselected.
-			For i As Integer = 1 To (DgvValores.Columns.Count - 4 - ((ColumHeader.Length) / 2) - 1)
+			For i As Integer = 1 To (DgvValores.Columns.Count - 3 - ((ColumHeader.Length) / 2))
 				DgvValores.Item(i, DgvValores.RowCount - 1).Value = New Bitmap(My.Resources.nada)
 			Next
 		Catch ex As Exception
@@ -725,7 +725,7 @@ Public Class FrmIng17
 			Next
 
 			Dim j As Integer = 1
-			For i As Integer = DgvValores.ColumnCount - 1 - ((ColumHeader.Length) / 2) To DgvValores.ColumnCount - 3
+			For i As Integer = DgvValores.ColumnCount - 2 - ((ColumHeader.Length) / 2) To DgvValores.ColumnCount - 3
 				Dim valorCelda As String = DgvValores.Item(i, DgvValores.RowCount - 1).Value
 				If DgvValores.Item(i, DgvValores.RowCount - 1).Value = "" Then
 					ICLSLlenacontrol.Mensaje(LblInfo, PictureBox2, "Falta seleccionar un valor de la caracteristica " & dgvEncabezado.Columns(j).HeaderText, 329)
@@ -736,9 +736,10 @@ Public Class FrmIng17
 
 			' Rows before iPosIni were loaded by desplegar and already exist as products, so
 			' saving starts after them.
-			For i As Integer = iPosIni To DgvValores.RowCount - 1
+			Dim hayError As Boolean = False
+			For i As Integer = Math.Max(iPosIni, 0) To DgvValores.RowCount - 1
 				Dim codigoProd As String = Nothing
-				If DgvValores.Item(DgvValores.ColumnCount - 1, i).Value <> "" Then
+				If DgvValores.Item(DgvValores.ColumnCount - 1, i).Value <> "1" Then
 					' The product code is the model code plus "-NN" from the row position: model
 					' "M" at row index 4 gives "M-05".
 					If i + 1 < 10 Then
@@ -753,6 +754,10 @@ Public Class FrmIng17
 
 					' A characteristic link is queued only when AltaProd returns 0. The new
 					' product's id is then read back by the code just created.
+					If CodigoPRODUCTO <> 0 Then
+						Call MensajeError(CodigoPRODUCTO)
+						hayError = True
+					End If
 					If CodigoPRODUCTO = 0 Then
 						Dim caracteristicas As New ClsEnt_CaractValor
 						caracteristicas.cidmodel01_caractvalor =
@@ -763,6 +768,7 @@ Public Class FrmIng17
 
 						caracteristicas.valorcarac_caractvalor = DgvValores.Item(DgvValores.ColumnCount - 2, i).Value
 						productoModelo.Add(caracteristicas)
+						DgvValores.Item(DgvValores.ColumnCount - 1, i).Value = "1"
 
 					End If
 				End If
@@ -773,7 +779,9 @@ Public Class FrmIng17
 			' All queued links are written in one call after the loop.
 			Dim guardaGrid As New ClsCDatCaractValor
 			guardaGrid.agregarValor(productoModelo)
-			ICLSLlenacontrol.Mensaje(LblInfo, PictureBox2, "Operación satisfactoria", 1)
+			If Not hayError Then
+				ICLSLlenacontrol.Mensaje(LblInfo, PictureBox2, "Operación satisfactoria", 1)
+			End If
 		Else
 			ICLSLlenacontrol.Mensaje(LblInfo, PictureBox2, "No existe ningún elemento para guardar", 327)
 		End If
@@ -893,8 +901,8 @@ Public Class FrmIng17
 
 	Private Sub DgvCaracteristicas_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DgvCaracteristicas.KeyPress
 		If e.KeyChar = ChrW(Keys.Space) Then
-			DgvCaracteristicas.Item("Cselect", DgvCaracteristicas.CurrentRow.Index - 1).Value = New Bitmap(My.Resources.tick)
-			DgvCaracteristicas.Item("Cestatus", DgvCaracteristicas.CurrentRow.Index - 1).Value = 1
+			DgvCaracteristicas.Item("Cselect", DgvCaracteristicas.CurrentRow.Index).Value = New Bitmap(My.Resources.tick)
+			DgvCaracteristicas.Item("Cestatus", DgvCaracteristicas.CurrentRow.Index).Value = 1
 		End If
 	End Sub
 

@@ -222,6 +222,10 @@ Public Class FrmIng18
     Private Sub tsbAgregar_Click(sender As Object, e As EventArgs) Handles tsbAgregar.Click
         ' Duplicates are checked against both the saved links and the pending list, so the INSERTs
         ' on Guardar never repeat a pair.
+        If idMolde = 0 Then
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Seleccione un molde.", 5)
+            Exit Sub
+        End If
         Dim valProductoMolde As DataTable = ICLSdevuelveDTS.DevuelveDTS("idprodu01", " moldeintegrador ", "WHERE id_molde = " & idMolde & " and idprodu01 = " & idProducto, 0).Tables(0)
         If ltProductos.Contains(idProducto) = False And valProductoMolde.Rows.Count = 0 Then
             ltProductos.Add(idProducto)

@@ -216,7 +216,7 @@ Public Class FrmIng20
             MostrarDatos("codigo_molde like '%" & ValidarSQL(txtDatBuscar.Text) & "%' or nombre_molde like '%" & ValidarSQL(txtDatBuscar.Text) & "%'")
 
         Else
-            MostrarDatos("clave like '%" & ValidarSQL(txtDatBuscar.Text) & "%' or nombre like '%" & ValidarSQL(txtDatBuscar.Text) & "%'")
+            MostrarDatos("clave_maquina like '%" & ValidarSQL(txtDatBuscar.Text) & "%' or nombre_maquina like '%" & ValidarSQL(txtDatBuscar.Text) & "%'")
 
         End If
     End Sub

@@ -246,7 +246,9 @@ Public Class FrmIng21
             If TxtIdDocto.Text > "" And TxtIdProd.Text > "" And TxtMarbeteInicio.Text > "" And TxtMarbeteFin.Text > "" Then
                 ' A range may not hold more labels than are pending. Both sides go through CDbl,
                 ' so empty or non-numeric text throws here and the Catch below reports it.
-                If CDbl(txtPendientes.Text) >= CDbl(TxtTotalMarbetes.Text) Then
+                ' On an update, the row's own saved total counts as available again.
+                Dim totalPrevio As Double = If(TxtIdMarbete.Text = "", 0, ClsFuncionesTK.ConsultaParametros("SELECT marb_total FROM tblMarbetes WHERE id = @p0", CLng(TxtIdMarbete.Text)).AsEnumerable().Sum(Function(f) CDbl(f(0))))
+                If CDbl(txtPendientes.Text) + totalPrevio >= CDbl(TxtTotalMarbetes.Text) Then
                     ' A zero or negative total means the end label is below the start. For
                     ' example, 150 to 101 gives -48.
                     If Convert.ToDouble(TxtTotalMarbetes.Text) > 0 Then

@@ -28,13 +28,17 @@ Partial Public Class FrmIng22
                         Dim ilngFila As Integer = 0
                         Dim FilaSeleccionada As Integer = 0
                         Dim codigo_barras As Integer
-                        ' Each selected cell is visited, not each row, so a row with several
-                        ' selected cells is processed once per cell.
+                        Dim filasProcesadas As New System.Collections.Generic.List(Of Integer)
+                        Dim algunoFallo As Boolean = False
+                        ' Each selected cell is visited, but a row with several selected cells
+                        ' is processed only once.
                         For i = 0 To iFilas
                             'obtiene el renglon de la primer celda seleccionada 
                             FilaSeleccionada = DgvCupones.SelectedCells.Item(i).RowIndex
                             'devuelve el renglon seleccionado 
                             ilngFila = CInt(FilaSeleccionada.ToString)
+                            If filasProcesadas.Contains(ilngFila) Then Continue For
+                            filasProcesadas.Add(ilngFila)
                             ' The bar code is held as an Integer, so it goes into the SQL text as
                             ' a bare number.
                             codigo_barras = DgvCupones.Rows(ilngFila).Cells("cod_barra").Value
@@ -55,11 +59,12 @@ Partial Public Class FrmIng22
                                 cancelacion = 1
                             Else
                                 cancelacion = 0
+                                algunoFallo = True
                             End If
                         Next
-                        ' cancelacion holds the outcome of the last cell examined, so this message
-                        ' reports on that cell only.
-                        If cancelacion = 1 Then
+                        ' The success message is shown only when every selected coupon was
+                        ' cancelled.
+                        If cancelacion = 1 AndAlso Not algunoFallo Then
                             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Cupones cancelados correctamente", 4)
                         Else
                             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Algunos cupones no se pueden cancelar, debido a que ya fueron asignados a un operario o ya fueron impresos", 1)
@@ -159,7 +164,7 @@ Partial Public Class FrmIng22
     ''' Remembers the quantity and row of the num_piezas cell last clicked.
     ''' </summary>
     Private Sub DgvCupones_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvCupones.CellClick
-        If e.ColumnIndex = num_piezas.Index Then
+        If e.ColumnIndex = num_piezas.Index AndAlso e.RowIndex >= 0 Then
             iNumBulto = DgvCupones.Item(e.ColumnIndex, e.RowIndex).Value
             iPosAct = e.RowIndex
         End If

@@ -50,12 +50,14 @@ Partial Public Class FrmIng22
 
             OdbConnection.CreaConnection(baseFinal, sTipoSistema)
 
-            claveUser = iClsDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" & IdUser, "S").Trim
-
-            ' Switches back to the company database. The key lookup above must stay between the
-            ' two CreaConnection calls. If it throws, the catch skips this line and the connection
-            ' stays on baseFinal.
-            OdbConnection.CreaConnection(base, sTipoSistema)
+            Try
+                claveUser = iClsDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" & IdUser, "S").Trim
+            Finally
+                ' Switches back to the company database. The key lookup above must stay between the
+                ' two CreaConnection calls. This runs even when the lookup throws, so the connection
+                ' does not stay on baseFinal.
+                OdbConnection.CreaConnection(base, sTipoSistema)
+            End Try
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -27,8 +27,9 @@ Partial Public Class FrmIng22
     End Sub
 
     Private Sub TxtPzaxBulto_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtPzaxBulto.KeyUp
-        If TxtPzaxBulto.Text <> "" Then
-            If CDbl(TxtPzaxBulto.Text) > CDbl(0) Then
+        Dim pzasBulto As Double
+        If TxtPzaxBulto.Text <> "" AndAlso Double.TryParse(TxtPzaxBulto.Text, pzasBulto) Then
+            If pzasBulto > CDbl(0) Then
                 If Convert.ToDouble(IIf(TxtPzaxBulto.Text = "", 0, TxtPzaxBulto.Text)) <= Convert.ToDouble(IIf(TxtTotalProducir.Text = "", 0, TxtTotalProducir.Text)) Then
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 3)
                     ' Rounded up so the last bundle may be partial, e.g. 1000 pieces at 300 per

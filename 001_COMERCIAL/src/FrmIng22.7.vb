@@ -16,6 +16,7 @@ Partial Public Class FrmIng22
                                 Dim c As Integer
 
                                 IClsManttoTablas.operacion("update tblCupones set estatus = 0 where Id_docto = " & CInt(TxtIdDocto.Text.Trim))
+                                CType(DgvCupones.DataSource, DataTable).DefaultView.RowFilter = ""
 
                                 For c = 0 To DgvCupones.Rows.Count - 1
 
@@ -48,7 +49,7 @@ Partial Public Class FrmIng22
             MDV = DgvCupones.DataSource
             MDV.DefaultView.RowFilter = String.Format("[" & cmbColumnas.SelectedItem.Value.ToString & "] Like '{0}%'", txtFiltro.Text.Trim.Replace("'", "''"))
         Catch ex As Exception
-
+            If DgvCupones.DataSource IsNot Nothing Then ICLSLlenaControl.Mensaje(LblInfo, picMensajes, ex.Message, 2)
         End Try
 
     End Sub

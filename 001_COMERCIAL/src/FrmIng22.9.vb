@@ -31,6 +31,8 @@ Partial Public Class FrmIng22
                 e.Graphics.DrawString(lstEtiqueta(mPageNumber).sLbl08, fSmallBold, Brushes.Black, 100.5!, 55)
 
                 e.Graphics.DrawString(lstEtiqueta(mPageNumber).sLbl07, fBoldLarge, Brushes.Black, 0, 72)
+                fSmallBold.Dispose()
+                fBoldLarge.Dispose()
                 ' The last entry ends the job. For example, with 5 labels, pages 0 to 4 are
                 ' printed and HasMorePages is False after the fifth.
                 mPageNumber += 1
@@ -63,6 +65,7 @@ Partial Public Class FrmIng22
                         e.HasMorePages = False
                     End If
                 Next
+                e.HasMorePages = True
             End If
 
         Catch ex As Exception
@@ -168,11 +171,11 @@ Partial Public Class FrmIng22
                 Dim nTotalProducir As Double = TxtTotalProducir.Text
                 Dim bNoCupon As Integer = DgvCupones.Item(e.ColumnIndex - 1, e.RowIndex).Value 'Obtener al número de etiqueta
                 Dim iContaEtiquetas As Integer = 0
-                ' Every row whose column 1 matches the edited row's column 2 gets the new
+                ' Every row whose column 2 matches the edited row's column 2 gets the new
                 ' quantity. The count of matches becomes the loop step below.
                 For Each fila As DataGridViewRow In DgvCupones.Rows
-                    If fila.Cells(1).Value = bNoCupon Then 'Buscar fila a cambiar
-                        fila.Cells(2).Value = nNuevoTotal 'Cambiar el valor
+                    If fila.Cells(2).Value = bNoCupon Then 'Buscar fila a cambiar
+                        fila.Cells(3).Value = nNuevoTotal 'Cambiar el valor
                         iContaEtiquetas += 1
                     End If
                 Next
@@ -182,7 +185,7 @@ Partial Public Class FrmIng22
                 ' Reads one row per group. For example, 12 rows with 3 matches reads rows 0, 3, 6
                 ' and 9.
                 For x = 0 To FinGrid Step iContaEtiquetas
-                    nSuma = nSuma + DgvCupones.Item(1, x).Value 'Obtener todos los totales de cada columna de cantidad
+                    nSuma = nSuma + DgvCupones.Item(3, x).Value 'Obtener todos los totales de cada columna de cantidad
                 Next
                 ' The difference is rounded to Integer. For example, a sum of 950 against a total
                 ' of 1000 shows "FALTAN-> 50".

@@ -61,23 +61,24 @@ Public Class FrmIng23
                 '...................................................................................
                 '................................GUARDAR...........................................
                 '...................................................................................
-                If sOperacion = "Nuevo" Then
-                    iClsManttoTablas.operacion("INSERT INTO tblnombreformula(nombre)values('" & TxtCodigo.Text & "')")
+                Dim bNuevoNombre As Boolean = (sOperacion = "Nuevo" OrElse iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & Comillas(TxtCodigo.Text) & "'", "S") = "NULL")
+                If bNuevoNombre Then
+                    iClsManttoTablas.operacion("INSERT INTO tblnombreformula(nombre)values('" & Comillas(TxtCodigo.Text) & "')")
                 End If
 
                 'Buscamos el id del nombre de la formula
                 idNombreFormula = iCLSdevuelveDts.DevuelveValor("idnomform", _
                                                            "tblnombreformula", _
-                                                           "where nombre='" & TxtCodigo.Text & "'", _
+                                                           "where nombre='" & Comillas(TxtCodigo.Text) & "'", _
                                                            "I")
 
                 'Guardamos los valores de las variables
                 For i As Integer = 0 To dgvValores.RowCount - 1
                     If dgvValores.Item(0, i).Value <> "" Then
-                        If dgvValores.Item(2, i).Value = "0" Then
-                            iClsManttoTablas.operacion("INSERT INTO tblValorFormula(idnomform,nombre,valor)values('" & idNombreFormula & "','" & dgvValores.Item(0, i).Value & "'," & dgvValores.Item(1, i).Value & ")")
+                        If bNuevoNombre OrElse dgvValores.Item(2, i).Value = "0" Then
+                            iClsManttoTablas.operacion("INSERT INTO tblValorFormula(idnomform,nombre,valor)values('" & idNombreFormula & "','" & Comillas(dgvValores.Item(0, i).Value) & "'," & CDbl(dgvValores.Item(1, i).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")")
                         Else
-                            iClsManttoTablas.operacion("update tblValorFormula set nombre='" & dgvValores.Item(0, i).Value & "',valor=" & dgvValores.Item(1, i).Value & " where idvalor=" & dgvValores.Item(2, i).Value)
+                            iClsManttoTablas.operacion("update tblValorFormula set nombre='" & Comillas(dgvValores.Item(0, i).Value) & "',valor=" & CDbl(dgvValores.Item(1, i).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where idvalor=" & dgvValores.Item(2, i).Value)
                         End If
 
                     End If
@@ -86,8 +87,8 @@ Public Class FrmIng23
                 'Guardamos las fórmulas
                 For i As Integer = 0 To DgvFormulas.RowCount - 1
                     If DgvFormulas.Item(0, i).Value <> "" Then
-                        If DgvFormulas.Item(1, i).Value = "0" Then
-                            iClsManttoTablas.operacion("INSERT INTO tblFormulas(idnomform,formula)values('" & idNombreFormula & "','" & DgvFormulas.Item(0, i).Value & "')")
+                        If bNuevoNombre OrElse DgvFormulas.Item(1, i).Value = "0" Then
+                            iClsManttoTablas.operacion("INSERT INTO tblFormulas(idnomform,formula)values('" & idNombreFormula & "','" & Comillas(DgvFormulas.Item(0, i).Value) & "')")
                         Else
                             If aFormulaAnt(i).CompareTo(DgvFormulas.Item(0, i).Value) <> 0 Then
                                 Dim sFormulaAnt As String = CStr(DgvFormulas.Item(1, i).Value)
@@ -97,11 +98,11 @@ Public Class FrmIng23
 
 
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & sFormulaNue & "' where SUBSTR(FORMULA,1," & sFormulaAnt.Length & ")='" & sFormulaAnt & "'")
+                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & Comillas(sFormulaNue) & "' where SUBSTR(FORMULA,1," & sFormulaAnt.Length + 1 & ")='" & sFormulaAnt & ":'")
                                 Else
-                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & sFormulaNue & "' where SUBSTRING(FORMULA,1," & sFormulaAnt.Length & ")='" & sFormulaAnt & "'")
+                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & Comillas(sFormulaNue) & "' where SUBSTRING(FORMULA,1," & sFormulaAnt.Length + 1 & ")='" & sFormulaAnt & ":'")
                                 End If
-                                iClsManttoTablas.operacion("update tblFormulas set formula='" & DgvFormulas.Item(0, i).Value & "' where idformula=" & DgvFormulas.Item(1, i).Value)
+                                iClsManttoTablas.operacion("update tblFormulas set formula='" & Comillas(DgvFormulas.Item(0, i).Value) & "' where idformula=" & DgvFormulas.Item(1, i).Value)
                             End If
                         End If
                     End If
@@ -109,7 +110,7 @@ Public Class FrmIng23
 
                 desplegar(iCLSdevuelveDts.DevuelveValor("idnomform", _
                                                            "tblnombreformula", _
-                                                           "where nombre='" & TxtCodigo.Text & "'", _
+                                                           "where nombre='" & Comillas(TxtCodigo.Text) & "'", _
                                                            "S").Trim)
 
                 'Mostrar Mensaje 
@@ -238,7 +239,13 @@ Public Class FrmIng23
                                                      "estruc_producto", _
                                                      "where SUBSTRING(FORMULA,1," & CInt(DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value).ToString.Length & ")=" & DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value, "S") = "NULL" Then
                         iClsManttoTablas.operacion("delete from tblformulas where idformula=" & DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value)
-                        DgvFormulas.Rows.RemoveAt(DgvFormulas.CurrentRow.Index)
+                        Dim iFila As Integer = DgvFormulas.CurrentRow.Index
+                        If aFormulaAnt IsNot Nothing AndAlso iFila < aFormulaAnt.Length Then
+                            Dim lFormulas As New System.Collections.Generic.List(Of String)(aFormulaAnt)
+                            lFormulas.RemoveAt(iFila)
+                            aFormulaAnt = lFormulas.ToArray()
+                        End If
+                        DgvFormulas.Rows.RemoveAt(iFila)
                     Else
                         MsgBox("Esta fórmula NO SE PUEDE ELIMINAR debido a que esta asignada a una o varias estructura")
                     End If
@@ -270,13 +277,13 @@ Public Class FrmIng23
             If DgvFormulas.RowCount > 0 Then
                 If MsgBox("Deseas eliminar todas las fórmulas de la colección", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Dim idFormulaNombre As String
-                    idFormulaNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & TxtCodigo.Text & "'", "S")
+                    idFormulaNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & Comillas(TxtCodigo.Text) & "'", "S")
                     If idFormulaNombre <> "NULL" Then
                         'Buscamos las formula de la colección
                         Dim dtFormula As DataTable
                         dtFormula = iCLSdevuelveDts.DevuelveDTS("FR.idformula", _
                                                                  "tblnombreformula NFR inner join tblFormulas FR on NFR.idnomform=fr.idnomform", _
-                                                                 "where nombre='" & TxtCodigo.Text & "'", _
+                                                                 "where nombre='" & Comillas(TxtCodigo.Text) & "'", _
                                                                  0).Tables(0)
 
 
@@ -288,11 +295,11 @@ Public Class FrmIng23
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 sFormula = iCLSdevuelveDts.DevuelveValor("FORMULA", _
                                                                          "estruc_producto", _
-                                                                         "where SUBSTR(FORMULA,1," & sFormulaFront.Length & ") = '" & dtFormula(i)(0) & "'", "S")
+                                                                         "where SUBSTR(FORMULA,1," & sFormulaFront.Length + 1 & ") = '" & sFormulaFront & ":'", "S")
                             Else
                                 sFormula = iCLSdevuelveDts.DevuelveValor("FORMULA", _
                                                                          "estruc_producto", _
-                                                                         "where SUBSTRING(FORMULA,1," & sFormulaFront.Length & ") = '" & dtFormula(i)(0) & "'", "S")
+                                                                         "where SUBSTRING(FORMULA,1," & sFormulaFront.Length + 1 & ") = '" & sFormulaFront & ":'", "S")
                             End If
 
 
@@ -334,7 +341,7 @@ Public Class FrmIng23
         Try
             If TxtCodigo.Text <> "" Then
                 Dim sidNombre As String
-                sidNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "WHERE nombre='" & TxtCodigo.Text & "'", "S")
+                sidNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "WHERE nombre='" & Comillas(TxtCodigo.Text) & "'", "S")
                 If sidNombre <> "NULL" Then
                     desplegar(sidNombre)
                 End If
@@ -369,7 +376,7 @@ Public Class FrmIng23
 
                     For i As Integer = 0 To DgvFormulas.RowCount - 1
                         sBusca2 = DgvFormulas.Item(0, i).Value
-                        If sBusca2.Contains(sBusca) Then
+                        If sBusca2 IsNot Nothing AndAlso sBusca2.Contains("[" & sBusca & "]") Then
                             MsgBox("No se puede eliminar las variable seleccionada, ya que está asignada a una fórmula")
                             Exit Sub
                         End If
@@ -581,6 +588,10 @@ Public Class FrmIng23
         Return strValoresV
     End Function
 
+    Private Function Comillas(ByVal sTexto As String) As String
+        Return (sTexto & "").Replace("'", "''")
+    End Function
+
     Private Sub dgvValores_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvValores.CellBeginEdit
         sValorAnt = dgvValores.Rows(dgvValores.CurrentRow.Index).Cells(0).Value
     End Sub
@@ -591,7 +602,7 @@ Public Class FrmIng23
             For j As Integer = 0 To DgvFormulas.RowCount - 1
                 Dim sFormula As String = DgvFormulas.Rows(j).Cells(0).Value
                 If sFormula <> "" Then
-                    sFormula = sFormula.Replace(sValorAnt, sValorNue)
+                    sFormula = sFormula.Replace("[" & sValorAnt & "]", "[" & sValorNue & "]")
                     DgvFormulas.Rows(j).Cells(0).Value = sFormula
                 End If
 

@@ -21,7 +21,7 @@ Partial Public Class FrmPln02
             ' returns -1 and the text is taken from index 7.
             XConcepto = XConcepto.Substring(XConcepto.LastIndexOf(">") + 8)
             Dim XOrden As String = Trim(cboOrdenP.SelectedValue)
-            If XOrden.Contains("_") Then XOrden = XOrden.Substring(3, XOrden.IndexOf("_"))
+            If XOrden.Contains("_") Then XOrden = XOrden.Substring(3, XOrden.IndexOf("_") - 3)
             cboOrdenP.ValueMember = "CFECHAEX01"
             Dim XFechaOrden As String = cboOrdenP.SelectedValue
             cboOrdenP.ValueMember = "ORDEN"
@@ -106,7 +106,7 @@ Partial Public Class FrmPln02
             Dim XnCantidad As Double
             Dim XCant As String = Trim(grdPartidas.CurrentRow.Cells("IDENT").Value)
             ' The stored quantity is scaled by the same fraction. The next query keeps only
-            ' entries whose CANTIDAD equals this value exactly.
+            ' entries whose CANTIDAD equals this value at single precision.
             XnCantidad = CDbl(ICLSDevuelveDts.DevuelveValor("cantidad", "planea_produccion", "WHERE ident=" & Trim(grdPartidas.CurrentRow.Cells("IDENT").Value), "S").Trim) * XPorcentaje
             ' Pipe-separated report header: company, lot pattern, product code, product name,
             ' customer, phone, order date, series. The report reads fields by position, so keep
@@ -122,7 +122,7 @@ Partial Public Class FrmPln02
             Dim XPeriodo As String = ""
             Dim XMinimo As String = ""
             Dim XMaximo As String = ""
-            Dim XObservaciones As Double
+            Dim XObservaciones As String = ""
 
             Dim XId As Integer = grdPartidas.CurrentRow.Cells("IDPRODU01").Value
             ' Weights come from the root structure row (PADRE '0') for this product and mold.
@@ -142,7 +142,7 @@ Partial Public Class FrmPln02
                    "-" & Mid(OrdenProd("CFECHAEX01"), 5, 6) = XFechaOrden _
                      And OrdenProd("Concepto") = XConcepto _
                      And OrdenProd("CODIGO") = XCve _
-                     And OrdenProd("CANTIDAD") = XnCantidad
+                     And CSng(OrdenProd("CANTIDAD")) = CSng(XnCantidad)
                    Order By OrdenProd("SECCION")
                    Select Col1 = XParamsLote _
                    , Col2 = Trim(OrdenProd("CLOTE01")) _

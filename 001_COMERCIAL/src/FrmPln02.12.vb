@@ -39,10 +39,9 @@ Partial Public Class FrmPln02
             prefMP_OP = Trim(cboOrdenP.SelectedValue)
 
             If prefMP_OP.Contains("_") Then
-                ' Reads from position 8 a count of characters equal to the index of the first
-                ' underscore. If the value is too short, the exception reaches the Catch and is
-                ' only shown as a message.
-                prefMP_OP = prefMP_OP.Substring(8, prefMP_OP.IndexOf("_"))
+                ' Reads from position 8 up to the first underscore. If the value is too short,
+                ' the exception reaches the Catch and is only shown as a message.
+                prefMP_OP = prefMP_OP.Substring(8, prefMP_OP.IndexOf("_") - 8)
             End If
 
             cboOrdenP.ValueMember = "CFECHAEX01"

@@ -16,7 +16,7 @@ Partial Public Class FrmPln02
         sAux = sAux.Substring(sLote.IndexOf(">") + 1)
 
         dtAux = ICLSDevuelveDts.DevuelveDTS("ident, idprodu01, Seccion, Unidad, Cantidad, Cantidad_u, Cantidad_u*" & CDbl(txtCantidadP.Text) & " as TotalProd, Padre, Codigo, producto, mrp, salida_act, Bautor, idprodu01b, Movdestino", "planea_produccion", "WHERE Orden=" & Mid(sOrdenB, 1, Len(sOrdenB) - 3) & " and Folio='" & Strings.Right(sOrdenB, 3) & "' and padre='" & sBusca_Codigo & "' and tipodoc='" & sAux & "' and serie=1").Tables(0)
-        Dim [iS] As Integer = ICLSDevuelveDts.DevuelveValor("IDENT", "Planea_produccion", "WHERE Orden=" & Mid(sOrdenB, 1, Len(sOrdenB) - 3) & " and Folio='" & Strings.Right(sOrdenB, 3) & "' and Serie=" & txtSerie.Text & " and Codigo='" & sBusca_Codigo & "' and tipodoc='" & sAux & "'", "S")
+        Dim [iS] As Integer = ICLSDevuelveDts.DevuelveValor("IDENT", "Planea_produccion", "WHERE Orden=" & Mid(sOrdenB, 1, Len(sOrdenB) - 3) & " and Folio='" & Strings.Right(sOrdenB, 3) & "' and Serie=" & CInt(txtSerie.Text) & " and Codigo='" & sBusca_Codigo & "' and tipodoc='" & sAux & "'", "S")
         Dim iRow As Integer = 0
         iNumReg = dtAux.Rows.Count
         If iNumReg >= 1 Then
@@ -42,9 +42,9 @@ Partial Public Class FrmPln02
                 iMovDes = dtAux.Rows(iRow).Item("Movdestino")
 
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    IClsManttoTablas.operacion("INSERT INTO planeaseries (Identpp, idprodu01, Seccion, Unidad, Cantidad, Cantidad_u, TotalProd, Padre, Codigo, Producto, FINICIAL, FFINAL, TINICIAL, TFINAL, Mrp, Salida_act, Bautor, Idprodu01b, Movdestino,ent_prod) VALUES (" & [iS] & "," & iIdProd01 & "," & iSeccion & "," & iUnidad & "," & dCant & "," & dCant_u & "," & dTotProd & ",'" & sPadre & "','" & sCodigo & "','" & sProducto & "'," & dtFecha_Inicial.ToString("{^yyyy/MM/dd HH:mm:ss}") & "," & dtFechaFinal.ToString("{^yyyy/MM/dd HH:mm:ss}") & "," & iTurnoInicial & "," & iTurnoFinal & "," & iMRP & "," & dSalida_Act & "," & sBaut & "," & iProd01b & "," & iMovDes & ",0)")
+                    IClsManttoTablas.operacion("INSERT INTO planeaseries (Identpp, idprodu01, Seccion, Unidad, Cantidad, Cantidad_u, TotalProd, Padre, Codigo, Producto, FINICIAL, FFINAL, TINICIAL, TFINAL, Mrp, Salida_act, Bautor, Idprodu01b, Movdestino,ent_prod) VALUES (" & [iS] & "," & iIdProd01 & "," & iSeccion & "," & iUnidad & "," & dCant & "," & dCant_u & "," & dTotProd & ",'" & Replace(sPadre, "'", "''") & "','" & Replace(sCodigo, "'", "''") & "','" & Replace(sProducto, "'", "''") & "'," & dtFecha_Inicial.ToString("{^yyyy/MM/dd HH:mm:ss}") & "," & dtFechaFinal.ToString("{^yyyy/MM/dd HH:mm:ss}") & "," & iTurnoInicial & "," & iTurnoFinal & "," & iMRP & "," & dSalida_Act & "," & sBaut & "," & iProd01b & "," & iMovDes & ",0)")
                 Else
-                    IClsManttoTablas.operacion("INSERT INTO planeaseries (Identpp, idprodu01, Seccion, Unidad, Cantidad, Cantidad_u, TotalProd, Padre, Codigo, Producto, FINICIAL, FFINAL, TINICIAL, TFINAL, Mrp, Salida_act, Bautor, Idprodu01b, Movdestino,ent_prod) VALUES (" & [iS] & "," & iIdProd01 & "," & iSeccion & "," & iUnidad & "," & dCant & "," & dCant_u & "," & dTotProd & ",'" & sPadre & "','" & sCodigo & "','" & sProducto & "','" & dtFecha_Inicial.ToString("yyyy/MM/dd") & "','" & dtFechaFinal.ToString("yyyy/MM/dd") & "'," & iTurnoInicial & "," & iTurnoFinal & "," & iMRP & "," & dSalida_Act & "," & sBaut & "," & iProd01b & "," & iMovDes & ",0)")
+                    IClsManttoTablas.operacion("INSERT INTO planeaseries (Identpp, idprodu01, Seccion, Unidad, Cantidad, Cantidad_u, TotalProd, Padre, Codigo, Producto, FINICIAL, FFINAL, TINICIAL, TFINAL, Mrp, Salida_act, Bautor, Idprodu01b, Movdestino,ent_prod) VALUES (" & [iS] & "," & iIdProd01 & "," & iSeccion & "," & iUnidad & "," & dCant & "," & dCant_u & "," & dTotProd & ",'" & Replace(sPadre, "'", "''") & "','" & Replace(sCodigo, "'", "''") & "','" & Replace(sProducto, "'", "''") & "','" & dtFecha_Inicial.ToString("yyyy/MM/dd") & "','" & dtFechaFinal.ToString("yyyy/MM/dd") & "'," & iTurnoInicial & "," & iTurnoFinal & "," & iMRP & "," & dSalida_Act & "," & sBaut & "," & iProd01b & "," & iMovDes & ",0)")
                 End If
 
                 If iSeccion = 5 Then
@@ -123,13 +123,13 @@ Partial Public Class FrmPln02
             End If
 
             Dim horast As Integer = 0
-            Dim minutost As Integer = 0
+            Dim minutost As Double = 0
 
             If chkTCambioM.Checked Then
                 cboMolde.ValueMember = "TCAMBIOM"
                 Dim dPos As Double = Trim(cboMolde.SelectedValue)
                 horast = CInt(Fix(dPos))
-                minutost = CInt((dPos - horast))
+                minutost = dPos - horast
                 cboMolde.ValueMember = "CODIGO_MO"
             End If
             cboMaquina.ValueMember = "Ftrabajo"
@@ -172,8 +172,8 @@ Partial Public Class FrmPln02
 
 #Region "Cambio de turno pendiente en el primer turno en ventas fuera de hora"
 
-            sClaveM = ICLSDevuelveDts.DevuelveValor("id_molde", "moldes", "WHERE codigo_m='" & cboMolde.Text.Trim & "'", "S")
-            sClaveM2 = cboMaquina.Text.Trim
+            sClaveM = ICLSDevuelveDts.DevuelveValor("id_molde", "moldes", "WHERE codigo_m='" & Replace(cboMolde.Text.Trim, "'", "''") & "'", "S")
+            sClaveM2 = Replace(cboMaquina.Text.Trim, "'", "''")
 
             If ICLSDevuelveDts.DevuelveValor("ftrabajo", "moldes_maquina", "WHERE idprodu01=" & iIdProd01 & " AND cve_molde=" & sClaveM & " AND cve_maq='" & sClaveM2 & "'", "S").Trim <> "3" Then
 

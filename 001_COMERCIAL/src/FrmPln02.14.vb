@@ -150,21 +150,22 @@ Partial Public Class FrmPln02
                     ListView3.Items.Clear()
                     Dim di As New IO.DirectoryInfo(pruta)
                     'Creacion de la carpeta temporal
-                    If System.IO.Directory.Exists("C:\Temporal") = False Then
-                        System.IO.Directory.CreateDirectory("C:\Temporal")
+                    Dim sTemp As String = IO.Path.Combine(IO.Path.GetTempPath(), "Temporal_" & Guid.NewGuid().ToString("N"))
+                    If System.IO.Directory.Exists(sTemp) = False Then
+                        System.IO.Directory.CreateDirectory(sTemp)
                     End If
 
                     For Each archivo As IO.FileInfo In di.GetFiles()
                         If archivo.Name.Contains("-") Then
 
                             If archivo.Name.Substring(hehpvyadq.tdtsddlfc(-266542220), archivo.Name.LastIndexOf("-")) = Strings.Trim((grdPartidas.CurrentRow.Cells("CCODIGOP01").Value)) & "_1" Then
-                                archivo.CopyTo("C:\Temporal\" & archivo.Name)
+                                archivo.CopyTo(IO.Path.Combine(sTemp, archivo.Name))
                             End If
 
                         End If
                     Next
 
-                    Dim diT As New IO.DirectoryInfo("C:\Temporal")
+                    Dim diT As New IO.DirectoryInfo(sTemp)
 
 
                     For Each archivo As IO.FileInfo In diT.GetFiles()
@@ -180,7 +181,7 @@ Partial Public Class FrmPln02
                         ListView3.Items.Add(itemx)
                     Next
 
-                    Shell("cmd.exe /c rmdir /s /q C:\Temporal", ojdzsvdcz.aysxhdxrt(-364870841), cgtelwjhp.ztopjsrwa(1654687005), laqfajaig.wxeacymuk(-1240635967))
+                    Shell("cmd.exe /c rmdir /s /q """ & sTemp & """", ojdzsvdcz.aysxhdxrt(-364870841), cgtelwjhp.ztopjsrwa(1654687005), laqfajaig.wxeacymuk(-1240635967))
 
                 End If
             End If

@@ -129,9 +129,9 @@ Partial Public Class FrmPln02
                 End If
             End If
             data = New DataTable
-            data = ICLSDevuelveDts.DevuelveDTS("TM.Fecha, tm.Horas, tc.Descrip, tm.ident, tm.identpp, tm.identtc, tm.tipo", "tiempome tm inner join tblconceptostk tc on tm.identtc=tc.ident", " where tm.tipo = 1 and (tc.ctipodoc=70 and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value & ")").Tables(0)
+            data = ICLSDevuelveDts.DevuelveDTS("TM.Fecha, tm.Horas, tc.Descrip, tm.ident, tm.identpp, tm.identtc, tm.tipo", "tiempome tm inner join tblconceptostk tc on tm.identtc=tc.ident", " where tm.tipo = " & bTiempoME & " and (tc.ctipodoc=" & If(bTiempoME = 1, 70, 72) & " and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value & ")").Tables(0)
             dgvTiemposMuertos.DataSource = data
-            DtTiemp = ICLSDevuelveDts.DevuelveValor("sum(horas) as Horas", "tiempome tm", "Where tm.tipo = 1 and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value, "D")
+            DtTiemp = ICLSDevuelveDts.DevuelveValor("sum(horas) as Horas", "tiempome tm", "Where tm.tipo = " & bTiempoME & " and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value, "D")
             txtTotalTME.Text = FormatNumber(DtTiemp, iDecimalesUnidades, TriState.True, TriState.True, TriState.True)
         End If
         txtTiempoME.Text = "0.00"
@@ -148,9 +148,9 @@ Partial Public Class FrmPln02
             If MessageBox.Show("Desea eliminar el tiempo muerto?", "Atención", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                 IClsManttoTablas.operacion("DELETE FROM tiempome WHERE ident=" & ident)
                 Dim data As New DataTable
-                data = ICLSDevuelveDts.DevuelveDTS("TM.Fecha, tm.Horas, tc.Descrip, tm.ident, tm.identpp, tm.identtc, tm.tipo", "tiempome tm inner join tblconceptostk tc on tm.identtc=tc.ident", " where tm.tipo = 1 and (tc.ctipodoc=70 and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value & ")").Tables(0)
+                data = ICLSDevuelveDts.DevuelveDTS("TM.Fecha, tm.Horas, tc.Descrip, tm.ident, tm.identpp, tm.identtc, tm.tipo", "tiempome tm inner join tblconceptostk tc on tm.identtc=tc.ident", " where tm.tipo = " & bTiempoME & " and (tc.ctipodoc=" & If(bTiempoME = 1, 70, 72) & " and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value & ")").Tables(0)
                 dgvTiemposMuertos.DataSource = data
-                Dim DtTiemp As String = ICLSDevuelveDts.DevuelveValor("sum(horas) as Horas", "tiempome tm", "Where tm.tipo = 1 and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value, "I")
+                Dim DtTiemp As String = ICLSDevuelveDts.DevuelveValor("sum(horas) as Horas", "tiempome tm", "Where tm.tipo = " & bTiempoME & " and tm.identpp=" & grdPartidas.CurrentRow.Cells("IDENT").Value, "I")
                 If DtTiemp = "" Or DtTiemp = "NULL" Then DtTiemp = "0.00"
                 txtTotalTME.Text = FormatNumber(DtTiemp, iDecimalesUnidades, TriState.False, TriState.False, TriState.True)
             End If
@@ -281,7 +281,7 @@ Partial Public Class FrmPln02
         sIdConcep = FrmGen002_Busquedas.Gidentificador
 
         ' If the search leaves the code empty, no orders are loaded.
-        If txtCodConcep.Text <> "" Then
+        If txtCodConcep.Text <> "" AndAlso Not bgwPedidos.IsBusy Then
             bgwPedidos.RunWorkerAsync()
         End If
     End Sub

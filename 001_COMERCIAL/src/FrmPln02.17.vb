@@ -229,12 +229,12 @@ Partial Public Class FrmPln02
             Next
 
             ' nRenglonD points one past the last written row. With the example above, this
-            ' outlines A23:J28.
-            objHoja.Range("A23:J" & nRenglonD).BorderAround2(, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
+            ' outlines A22:J27.
+            objHoja.Range("A22:J" & (nRenglonD - 1)).BorderAround2(, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
 
             ' An orientation of 1 is portrait.
             objHoja.PageSetup.Orientation = 1
-            objHoja.PageSetup.Zoom = True
+            objHoja.PageSetup.Zoom = False
             objHoja.PageSetup.FitToPagesWide = 1
             objHoja.PageSetup.FitToPagesTall = 3
 
@@ -261,9 +261,11 @@ Partial Public Class FrmPln02
             ObjApp = Nothing
 
         Catch ex As Exception
-            ' Any failure after Excel starts hides it, shows only the message and is not rethrown.
-            ' Files already written stay on disk.
+            ' Any failure after Excel starts hides it, closes the workbook without saving, quits
+            ' Excel, shows only the message and is not rethrown. Files already written stay on disk.
             ObjApp.Application.Visible = False
+            objLibro.Close(SaveChanges:=False)
+            ObjApp.Quit()
             objHoja = Nothing
             objLibro = Nothing
             ObjApp = Nothing

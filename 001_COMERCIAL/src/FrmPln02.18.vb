@@ -153,7 +153,7 @@ Partial Public Class FrmPln02
             xlHoja.Range("A20:J" & bandera).BorderAround2(, Excel.XlBorderWeight.xlMedium, 44)
             'Movemos nuestro documento de Excel de manera horizontal
             xlHoja.PageSetup.Orientation = Excel.XlPageOrientation.xlLandscape
-            xlHoja.PageSetup.Zoom = True
+            xlHoja.PageSetup.Zoom = False
             ' The sheet is one page wide and at most eight pages tall.
             xlHoja.PageSetup.FitToPagesWide = 1
             xlHoja.PageSetup.FitToPagesTall = 8
@@ -161,16 +161,23 @@ Partial Public Class FrmPln02
             ' Day and month are not zero-padded. Runs on the same day produce the same file name.
             archivo = "PlaneacionPorMP" & DateAndTime.Day(Now) & "-" & Month(Now) & "-" & Year(Now)
             ' The reports folder must already exist, or SaveAs throws and the Catch handles it.
+            xlAplicacion.DisplayAlerts = False
             xlLibro.SaveAs("C:\ReportesProduccion\" & archivo & ".xlsx")
             ' The PDF reuses the .xlsx base name. The last True is OpenAfterPublish, so the PDF
             ' opens once it is exported.
             xlLibro.ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, "C:\ReportesProduccion\" & archivo & ".pdf", Excel.XlFixedFormatQuality.xlQualityStandard, True, False, , , True)
             xlAplicacion.Application.Visible = False
+            xlLibro.Close(False)
+            xlAplicacion.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlHoja) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlHoja)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlLibro) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlLibro)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlAplicacion) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlAplicacion)
             xlHoja = Nothing
             xlLibro = Nothing
             xlAplicacion = Nothing
         Catch ex As Exception
             ' On failure Excel is made visible so the user can see the partly built workbook.
+            xlAplicacion.DisplayAlerts = True
             xlAplicacion.Application.Visible = True
             xlHoja = Nothing
             xlLibro = Nothing

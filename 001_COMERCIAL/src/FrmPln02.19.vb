@@ -108,6 +108,8 @@ Partial Public Class FrmPln02
 
         Catch ex As Exception
             aplicacionExcel.Application.Visible = False
+            libroExcel.Close(False)
+            aplicacionExcel.Quit()
             hojaExcel = Nothing
             libroExcel = Nothing
             aplicacionExcel = Nothing
@@ -181,7 +183,7 @@ Partial Public Class FrmPln02
             End With
             hojaExcel.Cells.Item(11, "A") = ProductoInformacion(16)
 
-            hojaExcel.Range("A1:F10").BorderAround2()
+            hojaExcel.Range("A1:F14").BorderAround2()
 
             hojaExcel.PageSetup.Orientation = Microsoft.Office.Interop.Excel.XlPageOrientation.xlLandscape
             hojaExcel.PageSetup.Zoom = False
@@ -201,6 +203,8 @@ Partial Public Class FrmPln02
 
         Catch ex As Exception
             aplicacionExcel.Application.Visible = False
+            libroExcel.Close(False)
+            aplicacionExcel.Quit()
             hojaExcel = Nothing
             libroExcel = Nothing
             aplicacionExcel = Nothing

@@ -704,7 +704,7 @@ Partial Public Class FrmPln02
         'cboTiempoMuerto
         '
         Me.cboTiempoMuerto.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
-        Me.cboTiempoMuerto.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.HistoryList
+        Me.cboTiempoMuerto.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.cboTiempoMuerto.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.cboTiempoMuerto.DisplayMember = "Descrip"
         Me.cboTiempoMuerto.DropDownWidth = 404

@@ -284,7 +284,7 @@ Partial Class FrmPln02
         Me.txtTurnI2.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtTurnI2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtTurnI2.Enabled = False
-        Me.txtTurnI2.Location = New System.Drawing.Point(71, 72)
+        Me.txtTurnI2.Location = New System.Drawing.Point(71, 13)
         Me.txtTurnI2.MaxLength = 2
         Me.txtTurnI2.Name = "txtTurnI2"
         Me.txtTurnI2.Size = New System.Drawing.Size(44, 22)
@@ -304,7 +304,7 @@ Partial Class FrmPln02
         '
         Me.txtTurnF2.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.txtTurnF2.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtTurnF2.Location = New System.Drawing.Point(71, 13)
+        Me.txtTurnF2.Location = New System.Drawing.Point(71, 72)
         Me.txtTurnF2.Name = "txtTurnF2"
         Me.txtTurnF2.Size = New System.Drawing.Size(41, 22)
         Me.txtTurnF2.TabIndex = 75

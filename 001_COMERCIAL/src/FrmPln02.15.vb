@@ -34,23 +34,23 @@ Partial Public Class FrmPln02
     End Sub
 
     ''' <summary>
-    ''' A return of True means the caller must stop. The message is already shown.
+    ''' A return of False means the caller must stop. The message is already shown.
     ''' </summary>
     Private Function SelOrden() As Boolean
         If grdPartidas.RowCount = 0 Then
             ICLSLlenaControl.Mensaje(Mensajes, Mensaje, "Seleccione una Orden de Producción")
-            Return True
+            Return False
         End If
 
         If grdPartidas.SelectedRows.Count = 0 Then
             ICLSLlenaControl.Mensaje(Mensajes, Mensaje, "Seleccione un Producto")
-            Return True
+            Return False
         End If
-        Return False
+        Return True
     End Function
 
     Private Sub cmdF3TM_Click(sender As Object, e As EventArgs) Handles cmdF3TM.Click
-        If SelOrden() Then
+        If Not SelOrden() Then
             Exit Sub
         End If
 
@@ -184,7 +184,7 @@ Partial Public Class FrmPln02
     End Sub
     Private Sub cmdF3TE_Click(sender As Object, e As EventArgs) Handles cmdF3TE.Click
         Dim bTipo As Byte
-        If SelOrden() Then
+        If Not SelOrden() Then
             Exit Sub
         End If
         bTipo = ValidaUsuario(Trim(mskAcceso.Text))

@@ -13,14 +13,14 @@ Partial Public Class FrmPln02
     Private Sub cmdSuspender_Click(sender As Object, e As EventArgs) Handles cmdSuspender.Click
         Dim iEstado As Int16
         Try
-            If SelOrden() = True Then Exit Sub
+            If SelOrden() = False Then Exit Sub
 
             Dim lidCuenta As Integer
 
-            ' Values below this threshold are refused as grouped orders; a non-numeric cell throws
+            ' Negative values are refused as grouped orders; a non-numeric cell throws
             ' and lands in the Catch.
             lidCuenta = Trim(grdPartidas.CurrentRow.Cells("MOVDESTINO").Value)
-            If lidCuenta < 259892289 Then
+            If lidCuenta < 0 Then
                 Call ICLSLlenaControl.Mensaje(Mensajes, Mensaje, "No se puede Suspender una orden agrupada... ", 4193)
                 Exit Sub
             Else
@@ -48,9 +48,9 @@ Partial Public Class FrmPln02
             End If
 
             sFolio = ICLSDevuelveDts.DevuelveValor("clave", "tblconceptostk", "where ident=3 and ctipodoc=1000", "S").Trim
-            ' Reads six characters starting four past where sFolio occurs in sLote; if sFolio is
+            ' Reads four characters starting four past where sFolio occurs in sLote; if sFolio is
             ' absent, IndexOf gives -1 and reading starts at 3.
-            idPar = sLote.Substring(sLote.IndexOf(sFolio) + 4, 6)
+            idPar = sLote.Substring(sLote.IndexOf(sFolio) + 4, 4)
 
             'Validamos el estado del pedido
             sEstadoPedido = ICLSDevuelveDts.DevuelveDTS("Clave, Ident", "tblconceptostk TC inner join seguimiento S on TC.ident=S.estado", " where S.cFolio=" & lidOrden & " and ctipodoc=10 and tipodoc='" & SqlTexto(sOrden) & "' and partida=" & idPar & " and s.serie='" & SqlTexto(sSerie) & "'", 0).Tables(0)
@@ -61,7 +61,7 @@ Partial Public Class FrmPln02
             End If
 
             sClave = cboOrdenP.Text.Trim
-            If iEstado = 9 Or iEstado = 8 Then
+            If Not (iEstado = 9 Or iEstado = 8) Then
 
                 Dim sCampoSerie As String = Nothing
                 If sClave.Contains("_") = True Then

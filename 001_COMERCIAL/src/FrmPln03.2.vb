@@ -59,7 +59,9 @@ Partial Public Class FrmPln03
             BackgroundWorker1.RunWorkerAsync()
         Catch ex As Exception
             ' An exception in any earlier step skips the rest of the load, including starting the
-            ' worker, so the unblock in RunWorkerCompleted does not run.
+            ' worker, so the unblock in RunWorkerCompleted does not run and is done here instead.
+            ICLSLlenaControl.Mensaje(LblInfo, PictureBox2, "", 1)
+            ICLSLlenaControl.BloqueaControl(Me, False)
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -81,12 +81,13 @@ Partial Public Class FrmPln03
                     bandera = 0
                 End If
 
-            Else
+            ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 If DgvMapa.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = Panel6.BackColor Or DgvMapa.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = Panel11.BackColor Then
 
                     Dim contextMuestraOrd As New ContextMenuStrip()
                     ' A new menu is built on every click. It also becomes the form's right-click
                     ' menu until the next click replaces it.
+                    If Me.ContextMenuStrip IsNot Nothing Then Me.ContextMenuStrip.Dispose()
                     Me.ContextMenuStrip = contextMuestraOrd
 
                     Dim sCelda() As String
@@ -104,8 +105,8 @@ Partial Public Class FrmPln03
                         ' an lOrdProd entry.
                         Dim s As String = buscaOrd("" & c & "," & b & "," & sCelda(m), sCelda(m))
 
-                        Dim titulo As String
-                        Dim sText As String
+                        Dim titulo As String = ""
+                        Dim sText As String = ""
 
                         Dim dtMuertos As DataTable
 
@@ -174,8 +175,12 @@ Partial Public Class FrmPln03
         Return s
     End Function
 
+    Private toolMapa As System.Windows.Forms.ToolTip
+
     Private Sub msgInstantaneo(titulo As String, sText As String)
+        If toolMapa IsNot Nothing Then toolMapa.Dispose()
         Dim toolInstance As New System.Windows.Forms.ToolTip()
+        toolMapa = toolInstance
         With toolInstance
             .IsBalloon = True
             .ToolTipIcon = ToolTipIcon.Info

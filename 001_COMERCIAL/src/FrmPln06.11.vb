@@ -8,18 +8,15 @@ Partial Public Class FrmPln06
                 If Asc(e.KeyChar) = 46 Then
                     If txtDivPart.Text.Contains(".") = True Then
                         e.Handled = True
-                        Dim sArr() As String = txtDivPart.Text.Split(".")
-                        If sArr.Length = 2 Then
-                            sArr(1) = sArr(0)
-                            sArr(0) = "0"
-                        End If
-                        If sArr(1).Length >= 5 Then
-                            e.Handled = True
-                        End If
                     End If
 
                 ElseIf Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                     e.Handled = True
+                ElseIf txtDivPart.Text.Contains(".") = True Then
+                    Dim sArr() As String = txtDivPart.Text.Split(".")
+                    If sArr(1).Length >= 5 AndAlso txtDivPart.SelectionLength = 0 AndAlso txtDivPart.SelectionStart > txtDivPart.Text.IndexOf(".") Then
+                        e.Handled = True
+                    End If
                 End If
             End If
         ElseIf rdbDivOrd.Checked = True Then
@@ -27,7 +24,7 @@ Partial Public Class FrmPln06
                 If txtDivPart.Text.Length >= 1 Then
                     e.Handled = True
                 End If
-                If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 59 Then
+                If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                     e.Handled = True
                 End If
             End If
@@ -141,6 +138,8 @@ Partial Public Class FrmPln06
                         Dim iDecimal As Integer = sDecimal
                         dCantidadRes = Math.Round(dCantidadRes, iDecimal, MidpointRounding.AwayFromZero)
                     End If
+                Else
+                    dCantidadRes = sc.Eval(valOriginal)
                 End If
             Else
 
@@ -148,12 +147,12 @@ Partial Public Class FrmPln06
                 dCantidadRes = sc.Eval(valOriginal)
             End If
 
-            Me.iClsManttoTablas.operacion("update estruc_producto set formula='" & idFormula & ":" & val & "',cantidad=" & dCantidadRes & " where codigo='" & Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 2, i).Value & "'")
+            Me.iClsManttoTablas.operacion("update estruc_producto set formula='" & idFormula & ":" & val.Replace("'", "''") & "',cantidad=" & dCantidadRes & " where codigo='" & CStr(Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 2, i).Value).Replace("'", "''") & "'")
             Dim sCadena As String = idFormula & ":" & val & ":" & iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admproductos"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccodigop01='", "ccodigoproducto='") & Me.dgvValorFormula.Item(0, i).Value & "'", "S") & ":" & CStr(Me.DgvPedidos.CurrentRow.Index + 1) & ":" & CStr(dCantidadRes) & ":" & Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 1, i).Value
             Dim iPos As Integer
             Dim bResultado = buscarFormula(sCadena, iPos)
             If bResultado = 0 Then
-                lstFrmDocto.Add(idFormula & ":" & val & ":" & iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admproductos"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccodigop01='", "ccodigoproducto='") & Me.dgvValorFormula.Item(9, i).Value & "'", "S") & ":" & CStr(Me.DgvPedidos.CurrentRow.Index + 1) & ":" & CStr(dCantidadRes) & ":" & Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 1, i).Value)
+                lstFrmDocto.Add(idFormula & ":" & val & ":" & iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admproductos"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccodigop01='", "ccodigoproducto='") & Me.dgvValorFormula.Item(0, i).Value & "'", "S") & ":" & CStr(Me.DgvPedidos.CurrentRow.Index + 1) & ":" & CStr(dCantidadRes) & ":" & Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 1, i).Value)
             Else
                 lstFrmDocto(iPos) = sCadena
             End If

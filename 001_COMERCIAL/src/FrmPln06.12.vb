@@ -25,7 +25,7 @@ Partial Public Class FrmPln06
                         Dim vstrIdDocto As String = iClsDevuelveDts.DevuelveValor("iddocto", "transacciodocto", "WHERE concep='OP' and folio=" + vstrFolio + " and serie='" + vstrSerie + "'", "S").Trim
                         ' Must run before the movement rows are deleted, because it reaches the
                         ' characteristic rows through them.
-                        iClsManttoTablas.operacion("delete EC from transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto inner join tblEstrucCaracteristicas EC on " & IIf(sTipoSistema = "AdminPAQ", "str(TM.idmovi,30)", "convert(char,TM.idmovi)") & "=EC.idcodpad where folio=" & vstrFolio & " and concep='OP'")
+                        iClsManttoTablas.operacion("delete EC from transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto inner join tblEstrucCaracteristicas EC on " & IIf(sTipoSistema = "AdminPAQ", "str(TM.idmovi,30)", "convert(char,TM.idmovi)") & "=EC.idcodpad where folio=" & vstrFolio & " and concep='OP' and TD.serie='" & vstrSerie & "'")
                         'Ahora si procedemos a eliminar el documento y todo lo relacionado a este
                         iClsManttoTablas.operacion("DELETE FROM transacciomovi WHERE iddocto=" + vstrIdDocto)
                         ' Runs after its movement rows are removed.

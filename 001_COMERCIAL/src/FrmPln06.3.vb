@@ -131,7 +131,7 @@ Partial Public Class FrmPln06
 
                     For intContador As Integer = 0 To lstFormulas.Count - 1
                         Dim intColumn As Integer = 0
-                        For Each chrCaracter As Char In lstFormulas.Item(intContador).Split(Chr(9))(1) 'No se debe manejar el chr
+                        For Each chrCaracter As Char In lstFormulas.Item(intContador).Split("!"c)(3)
                             If chrCaracter = "[" Then
                                 intColumn += 1
                             End If
@@ -175,7 +175,7 @@ Partial Public Class FrmPln06
                 Dim intContadorCol As Integer = 0
 
                 For intContador As Integer = 0 To lstFormulas.Count - 1
-                    Dim lstTexto() As String = lstFormulas.Item(intContador).Split(Chr(9))
+                    Dim lstTexto() As String = lstFormulas.Item(intContador).Split("!"c)
 
                     dgvValorFormula.Rows.Add(lstTexto(0), lstTexto(2))
 
@@ -185,7 +185,7 @@ Partial Public Class FrmPln06
                     ' whole text is read. Each "[name=value]" fills two cells, the name and then
                     ' the value, so "[a=2][b=5]" gives a, 2, b, 5. Text outside the brackets is
                     ' ignored.
-                    Dim chrFormula() As Char = lstTexto(1).Substring(lstTexto(1).IndexOf(":") + 1).ToArray()
+                    Dim chrFormula() As Char = lstTexto(3).Substring(lstTexto(3).IndexOf(":") + 1).ToArray()
 
                     For intCaracter As Integer = 0 To chrFormula.Length - 1
                         If chrFormula(intCaracter) = "[" Then
@@ -216,9 +216,9 @@ Partial Public Class FrmPln06
                     Next
                     ' Each formula row starts filling again from column 0.
                     intContadorCol = 0
-                    ' The last column is always the hidden ident, which gets the trimmed fourth
+                    ' The last column is always the hidden ident, which gets the trimmed fifth
                     ' field.
-                    dgvValorFormula.Item(dgvValorFormula.Columns.Count - 1, dgvValorFormula.Rows.Count - 1).Value = lstTexto(3).Trim()
+                    dgvValorFormula.Item(dgvValorFormula.Columns.Count - 1, dgvValorFormula.Rows.Count - 1).Value = lstTexto(4).Trim()
 
                 Next
 

@@ -49,7 +49,7 @@ Partial Public Class FrmIng24
                 GCampo2 = "ProductName"
                 GCampo3 = "ProductID"
                 Gtabla = "estruc_producto inner join orgProduct on estruc_producto.idprodu01=orgProduct.ProductID"
-                GCondicion = "Where padre='0' and ProductTypeID=2 AND DiscontinuedOn is null or DiscontinuedOn > GETDATE() and "
+                GCondicion = "Where padre='0' and ProductTypeID=2 AND (DiscontinuedOn is null or DiscontinuedOn > GETDATE()) and "
             End If
 
             ICLSConfiguraControl.BuscaF3(txtCodigoP, , , Nothing)

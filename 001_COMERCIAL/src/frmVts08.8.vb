@@ -34,7 +34,7 @@ Partial Public Class FrmVts08
                     Dim sCatalogos2 As String = "ProductName"
                     Dim sCatalogos3 As String = "ProductID"
                     Dim sConcat As String = "estruc_producto INNER JOIN orgProduct ON estruc_producto.idprodu01=orgProduct.ProductID"
-                    Dim sCodWhere As String = "WHERE padre='0' AND DiscontinuedOn IS NULL OR DiscontinuedOn > GETDATE() AND ProductKey <> '' AND "
+                    Dim sCodWhere As String = "WHERE padre='0' AND (DiscontinuedOn IS NULL OR DiscontinuedOn > GETDATE()) AND ProductKey <> '' AND "
                     sCod = catalogoF3(sCatalogos, sCatalogos2, sCatalogos3, sConcat, sCodWhere, FrmGen002_Busquedas)
                 End If
 

@@ -279,6 +279,36 @@ Public Class PlaneacionTests
     End Sub
 
 
+    ' Eliminar la orden de producción 9560 de la serie B borra las características de sus renglones y
+    ' deja las de la orden del mismo folio sin serie.
+    <Fact>
+    Public Sub EliminarOrdenDeProduccionDejaLaDelMismoFolioEnOtraSerie()
+        AbreEmpresaDemo()
+        BorraOrden(9560)
+        Dim movimientos As New List(Of String)
+        For Each serie In {"", "B"}
+            Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, sistemorig) VALUES ('OP', 9560, @p0, '15/01/2030', 'LORLEREL')", serie)
+            Dim iddocto As Integer = CInt(Sql("SELECT iddocto FROM transacciodocto WHERE concep='OP' AND folio=9560 AND serie=@p0", serie)(0)(0))
+            Sql("INSERT INTO transacciomovi (iddocto, consec, unidades, codprod, idprod) VALUES (@p0, 1, 5, 'PT001', 1)", iddocto)
+            movimientos.Add(CStr(Sql("SELECT idmovi FROM transacciomovi WHERE iddocto=@p0", iddocto)(0)(0)))
+            Sql("INSERT INTO tblEstrucCaracteristicas (idcodpad, idprodu01, cantidad) VALUES (@p0, 1, 5)", movimientos.Last())
+            Sql("INSERT INTO seguimiento (cfolio, estado, tipodoc, serie, partida) VALUES (9560, 1, 'OP', @p0, 1)", serie)
+        Next
+        Dim avisos As New List(Of String)
+        Using si As Timer = ContestaSi(avisos), t As Timer = CierraAvisos(avisos), frm As New FrmPln06
+            frm.Show()
+            CType(Campo(frm, "txtFolio"), TextBox).Text = "9560"
+            CType(Campo(frm, "Txtserie"), TextBox).Text = "B"
+            Llama(frm, "tsbEliminar_Click", frm, EventArgs.Empty)
+        End Using
+        Assert.Equal("Transacción realizada con éxito", avisos.Last())
+        Dim quedan As DataTable = Sql("SELECT idcodpad FROM tblEstrucCaracteristicas WHERE idcodpad IN (@p0, @p1)", movimientos(0), movimientos(1))
+        Assert.Equal({movimientos(0)}, quedan.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray)
+        Sql("DELETE FROM tblEstrucCaracteristicas WHERE idcodpad=@p0", movimientos(0))
+        Sql("DELETE FROM seguimiento WHERE cfolio=9560 AND tipodoc='OP'")
+        BorraOrden(9560)
+    End Sub
+
     ' Trabajo: calendario de producción (FrmGen13): número de orden + Enter, elegir el producto;
     ' la rejilla trae el renglón planeado y la fecha de entrega.
     <Fact>

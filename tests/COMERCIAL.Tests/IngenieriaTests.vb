@@ -537,6 +537,35 @@ Public Class IngenieriaTests
         Assert.Equal({"PT9603:MP9606"}, grafico)
     End Sub
 
+    ' Implosión con subensambles anidados: SE9685 (2 por pieza) lleva SE9686 (3), que lleva MP9605 (0.5);
+    ' MP9604 (2 por pieza) viene después del subensamble. Lo requerido multiplica toda la cadena: 3 (antes 1.5)
+    ' y al hermano no lo escala el subensamble (antes 6).
+    <Fact>
+    Public Sub ImplosionConSubensamblesAnidados()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        SiembraProducto(9605, "MP9605", "MATERIA SEGUNDA")
+        SiembraProducto(9685, "SE9685", "SUBENSAMBLE UNO")
+        SiembraProducto(9686, "SE9686", "SUBENSAMBLE DOS")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, rh, comp_mt, unidad, cantidad, proceso, n_optimo) VALUES " &
+            "('E9603', 'SE9685', 'SUBENSAMBLE UNO', 9685, 9603, 'OPERACION', 0, 4, '1', 2, 'P96', 1), ('0', 'E9685', 'SE9685', 9685, 9685, 'OPERACION', 0, 1, '1', 1, 'P96', 1), " &
+            "('E9685', 'SE9686', 'SUBENSAMBLE DOS', 9686, 9685, 'OPERACION', 0, 4, '1', 3, 'P96', 1), ('0', 'E9686', 'SE9686', 9686, 9686, 'OPERACION', 0, 1, '1', 1, 'P96', 1), " &
+            "('E9686', 'MP9605', 'MATERIA SEGUNDA', 9605, 9686, 'OPERACION', 0, 3, '1', 0.5, 'P96', 1)")
+        Dim avisos As New List(Of String)
+        Dim filas As New List(Of String())
+        EnLaOpcion(Of FrmIng24)("M50017", avisos, Sub(frm)
+            Using EligeEnBusqueda("PT9603", avisos)
+                Llama(frm, "cmdF3P_Click", frm, EventArgs.Empty)
+            End Using
+            filas.AddRange(frm.tgvListaMat.Rows.Cast(Of DataGridViewRow).Select(Function(r) {CStr(r.Cells(0).Value), CStr(r.Cells(4).Value)}))
+        End Sub)
+        BorraSiembra()
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Assert.Equal({"PT9603", "SE9685", "SE9686", "MP9605", "MP9604"}, filas.Select(Function(f) f(0)))
+        Assert.Equal(3D, CDec(filas(3)(1)))
+        Assert.Equal(2D, CDec(filas(4)(1)))
+    End Sub
+
 
     ' Como el usuario: Ingeniería > Materia prima por estructura; la materia en cada lista, y una clave
     ' que no existe.

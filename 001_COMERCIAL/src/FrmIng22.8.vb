@@ -73,6 +73,7 @@ Partial Public Class FrmIng22
                     dtDatos.Merge(dtDatosMin)
                     dtDatos.Merge(dtDatosPro)
                     dtDatos.DefaultView.Sort = "codigo_de_barras asc"
+                    dtDatos = dtDatos.DefaultView.ToTable()
 
                     ' The counter is computed before the update below and covers every coupon of
                     ' the document. A maximum of 0 gives 1, which counts as a first print. A
@@ -89,6 +90,7 @@ Partial Public Class FrmIng22
 
 
                     cnx.Open()
+                    Try
                     ' The table is emptied first, so after a run it holds only this batch of
                     ' coupons.
                     Dim cmd9 As New OleDb.OleDbCommand("delete from cupon", cnx)
@@ -227,7 +229,9 @@ Partial Public Class FrmIng22
                         cmd11.ExecuteNonQuery()
 
                     Next
-                    cnx.Close()
+                    Finally
+                        cnx.Close()
+                    End Try
 
                     ' This message appears before the counter update and the audit entries. If
                     ' either of those fails afterwards, the cupon table is already written.
@@ -284,12 +288,14 @@ Partial Public Class FrmIng22
             codigo39.Code = codigo
             codigo39.GenerateChecksum = True
             codigo39.CodeType = iTextSharp.text.pdf.Barcode128.CODE128
-            Dim bm As New Bitmap(codigo39.CreateDrawingImage(Color.Black, Color.White))
+            Dim imgCodigo As System.Drawing.Image = codigo39.CreateDrawingImage(Color.Black, Color.White)
+            Dim bm As New Bitmap(imgCodigo)
+            imgCodigo.Dispose()
             Dim newImage As Image = New Bitmap(bm.Width, bm.Height)
             Dim graphic As Graphics
             graphic = Graphics.FromImage(newImage)
 
-            graphic.FillRectangle(New SolidBrush(Color.White), 0, 0, bm.Width, bm.Height)
+            graphic.FillRectangle(Brushes.White, 0, 0, bm.Width, bm.Height)
             ' The canvas keeps the barcode's size. Drawing at (-35, 10) cuts 35 pixels from the
             ' left and 10 from the bottom, and leaves a white band 10 pixels high at the top.
             graphic.DrawImage(bm, -35, 10)
@@ -297,6 +303,7 @@ Partial Public Class FrmIng22
             lblCol5.ImageAlign = ContentAlignment.MiddleLeft
             lblCol5.Image = newImage
             graphic.Dispose()
+            bm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -88,6 +88,7 @@ Partial Public Class FrmIng22
                         ' label program reads it from there.
                         cnxn = New OleDbConnection("Provider=VFPOLEDB.1;Data Source=\\tsclient\C\cuponprod;mode=share deny Read;BackGroudFetch=Yes")
                         cnxn.Open()
+                        Try
 
                         Dim objCommand As OleDbCommand
                         ' Existing rows are removed first so the cupon table holds only this
@@ -188,19 +189,24 @@ Partial Public Class FrmIng22
                             objCommand.Parameters.AddWithValue("?", lblCol8.Text)
                             objCommand.ExecuteNonQuery()
                         Next
+                        Finally
+                            cnxn.Close()
+                        End Try
 
                         ' The success message appears before the print counts are updated. A
                         ' failure below still leaves the cupon rows written.
-                        cnxn.Close()
                         MsgBox("El proceso concluyo de froma correcta!!!", MsgBoxStyle.OkOnly)
 
                         '--ACTUALIZACION DE EL COUNT DE impreso EN TBLCUPONES
                         Dim RowIndexTemp As String
                         Dim idActTemp As Integer
-                        ' Like the collection loop, this runs once per selected cell.
+                        ' Unlike the collection loop, each selected row is handled once.
+                        Dim filasHechas As New List(Of Integer)
                         For i As Integer = 0 To DgvCupones.SelectedCells.Count - 1 Step +1
                             RowIndexTemp = DgvCupones.SelectedCells(i).RowIndex
                             idActTemp = RowIndexTemp.ToString()
+                            If filasHechas.Contains(idActTemp) Then Continue For
+                            filasHechas.Add(idActTemp)
                             '--new calc impreso
                             Dim tcImpreso As String = iClsDevuelveDts.DevuelveValor("max(impreso) + 1", "tblCupones", "where Cod_barra = " & ValorNumerico(DgvCupones.Item("cod_barra", idActTemp).Value) & " and Estatus = 1", "S")
                             ' Only active coupons (Estatus = 1) are counted and updated, matching

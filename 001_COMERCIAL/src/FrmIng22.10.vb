@@ -79,9 +79,9 @@ Partial Public Class FrmIng22
                         ' then 2, then 3.
                         dtDatos.Merge(dtMinutosImproductivos)
                         dtDatos.Merge(dtOperaciones)
-                        ' This sorts only the view. The loop below reads Rows, so it keeps the
-                        ' merge order, and a layout reload happens at most once per type.
+                        ' The loop below reads the sorted copy, so coupons go out in barcode order.
                         dtDatos.DefaultView.Sort = "codigo_de_barras asc"
+                        dtDatos = dtDatos.DefaultView.ToTable()
 
                         Dim cnxn As New OleDbConnection
                         ' The target table is a Visual FoxPro table in the cuponprod folder. The

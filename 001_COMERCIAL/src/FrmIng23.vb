@@ -237,7 +237,7 @@ Public Class FrmIng23
                 If MsgBox("Deseas eliminar la fórmula seleccionado", MsgBoxStyle.YesNo) = vbYes Then
                     If iCLSdevuelveDts.DevuelveValor("FORMULA", _
                                                      "estruc_producto", _
-                                                     "where SUBSTRING(FORMULA,1," & CInt(DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value).ToString.Length & ")=" & DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value, "S") = "NULL" Then
+                                                     "where SUBSTRING(FORMULA,1," & CInt(DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value).ToString.Length + 1 & ")='" & DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value & ":'", "S") = "NULL" Then
                         iClsManttoTablas.operacion("delete from tblformulas where idformula=" & DgvFormulas.Item(1, DgvFormulas.CurrentRow.Index).Value)
                         Dim iFila As Integer = DgvFormulas.CurrentRow.Index
                         If aFormulaAnt IsNot Nothing AndAlso iFila < aFormulaAnt.Length Then

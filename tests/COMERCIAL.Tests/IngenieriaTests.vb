@@ -67,6 +67,33 @@ Public Class IngenieriaTests
         Assert.Equal({"Round([A]*[B],1)", "Sqr([B])"}, formulas)
     End Sub
 
+    ' Con una colección cargada (su nombre tecleado), otro nombre y Guardar la guardan como nueva con sus
+    ' valores y fórmulas; la cargada queda igual. El nombre lleva una comilla (pulgadas).
+    <Fact>
+    Public Sub ColeccionCargadaConOtroNombreSeGuardaComoNueva()
+        AbreEmpresaDemo()
+        Dim nueva As String = "F9652 TUBO 1/2'"
+        BorraFormula("F9651") : BorraFormula(nueva)
+        Sql("INSERT INTO tblnombreformula (nombre) VALUES ('F9651')")
+        Dim id As String = Sql("SELECT idnomform FROM tblnombreformula WHERE nombre = 'F9651'").Rows(0)(0).ToString
+        Sql("INSERT INTO tblvalorformula (idnomform, nombre, valor) VALUES (@p0, 'A', 1.5)", id)
+        Sql("INSERT INTO tblformulas (idnomform, formula) VALUES (@p0, '[A]*2')", id)
+        Dim avisos As New List(Of String)
+        EnLaOpcion(Of FrmIng23)("M50033", avisos, Sub(frm)
+            frm.TxtCodigo.Text = "F9651"
+            Llama(frm, "TxtCodigo_LostFocus", frm.TxtCodigo, EventArgs.Empty)
+            frm.TxtCodigo.Text = nueva
+            Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+        End Sub)
+        Dim guardada = Function(nombre As String) Sql("SELECT V.nombre, V.valor, F.formula FROM tblnombreformula N INNER JOIN tblvalorformula V ON V.idnomform = N.idnomform INNER JOIN tblformulas F ON F.idnomform = N.idnomform WHERE N.nombre = @p0", nombre).
+            Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim & " " & CDec(r(1)).ToString("0.0", Globalization.CultureInfo.InvariantCulture) & " " & r(2).ToString.Trim).ToArray
+        Dim cargada As String() = guardada("F9651"), copia As String() = guardada(nueva)
+        BorraFormula("F9651") : BorraFormula(nueva)
+        Assert.Equal({"La transacción se realizó de forma correcta"}, avisos.ToArray)
+        Assert.Equal({"A 1.5 [A]*2"}, cargada)
+        Assert.Equal({"A 1.5 [A]*2"}, copia)
+    End Sub
+
     Private Shared Sub BorraFormula(nombre As String)
         For Each tabla As String In {"tblformulas", "tblvalorformula"}
             Sql("DELETE FROM " & tabla & " WHERE idnomform IN (SELECT idnomform FROM tblnombreformula WHERE nombre = @p0)", nombre)

@@ -552,6 +552,17 @@ Public Class DestajoTests
                     Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                     Assert.Equal({"1 6", "2 1", "3 3"}, Sql("SELECT tipo_cupon, COUNT(*) FROM tblcupones WHERE id_docto = 9321 GROUP BY tipo_cupon ORDER BY tipo_cupon").AsEnumerable().Select(Function(r) CInt(r(0)) & " " & CInt(r(1))).ToArray())
                     Assert.Equal(0, Sql("SELECT cod_barra FROM tblcupones WHERE id_docto IN (9321, 9322) GROUP BY cod_barra HAVING COUNT(*) > 1").Rows.Count)
+                    ' Cancelar la orden con Filtrar ocultando un cupón (de otro proceso) deja en la bitácora los diez.
+                    Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (9322, 'P9322', 'PROCESO 9322')")
+                    Sql("UPDATE tblcupones SET id_proceso = 9322 WHERE id = (SELECT MAX(id) FROM tblcupones WHERE id_docto = 9321)")
+                    Llama(frm, "llenar_grid")
+                    CType(Campo(frm, "txtFiltro"), TextBox).Text = "PROCESO 9321"
+                    Assert.Equal(9, CType(Campo(frm, "DgvCupones"), DataGridView).Rows.Count)
+                    Using ContestaSi(avisos)
+                        Llama(frm, "tsbCancelar_Click", frm, EventArgs.Empty)
+                    End Using
+                    Assert.Equal({"Deseas cancelar la Orden de Produccion"}, avisos.ToArray)
+                    Assert.Equal(10, CInt(Sql("SELECT COUNT(*) FROM tblBitacora_Cupones WHERE id_doc = 9321 AND concepto = 'CANCELACIÓN DE CUPÓN'").Rows(0)(0)))
                 End Sub)
         Finally
             BorraOrdenDeCupones()
@@ -566,7 +577,7 @@ Public Class DestajoTests
         Sql("DELETE FROM seguimiento WHERE cfolio = 9321")
         Sql("DELETE FROM tblasignacion WHERE idasig IN (9321, 9322)")
         Sql("DELETE FROM tblactividades WHERE idactivid IN (9321, 9322, 9323, 9324)")
-        Sql("DELETE FROM procesos WHERE id_pross = 9321")
+        Sql("DELETE FROM procesos WHERE id_pross IN (9321, 9322)")
         Sql("DELETE FROM tblEtiqueta WHERE Id = 9321")
     End Sub
 

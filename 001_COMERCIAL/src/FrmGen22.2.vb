@@ -109,11 +109,14 @@ Partial Public Class FrmGen22
 
                                 ' The barcode is drawn 4 pixels down on a white canvas of the same
                                 ' size.
-                                Dim bm As New Bitmap(code.CreateDrawingImage(Drawing.Color.Black, Drawing.Color.White))
-                                Dim Img As New Bitmap(bm.Width, bm.Height)
-                                Dim consonantG As Graphics = Graphics.FromImage(Img)
-                                consonantG.FillRectangle(New SolidBrush(Color.White), 0, 0, bm.Width, bm.Height)
-                                consonantG.DrawImage(bm, 0, 4)
+                                Dim Img As Bitmap
+                                Using imgCodigo As Drawing.Image = code.CreateDrawingImage(Drawing.Color.Black, Drawing.Color.White), bm As New Bitmap(imgCodigo)
+                                    Img = New Bitmap(bm.Width, bm.Height)
+                                    Using consonantG As Graphics = Graphics.FromImage(Img), brochaBlanca As New SolidBrush(Color.White)
+                                        consonantG.FillRectangle(brochaBlanca, 0, 0, bm.Width, bm.Height)
+                                        consonantG.DrawImage(bm, 0, 4)
+                                    End Using
+                                End Using
                                 picCodigo.Image = Img
 
                                 ' Column 0 is the product code. A coupon passes its pieces and the

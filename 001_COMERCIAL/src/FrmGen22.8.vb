@@ -62,7 +62,7 @@ Partial Public Class FrmGen22
     Private Sub dgvAsignacion_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvAsignacion.CellClick
         DejarMensajeEnModoDepuracion()
         ' Only rows below NumRenglon and only column 11 (Fecha mov., which ponerFecha writes) open the picker.
-        If e.RowIndex < NumRenglon Then
+        If e.RowIndex >= 0 AndAlso e.RowIndex < NumRenglon Then
             If e.ColumnIndex = 11 Then
                 ' This keeps the cell value as it was when the picker opened.
                 sFechaLab = Me.dgvAsignacion.Item(e.ColumnIndex, e.RowIndex).Value

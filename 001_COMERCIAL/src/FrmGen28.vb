@@ -184,6 +184,7 @@ Public Class FrmGen28
 
                 Else
                     If dgvDestino.Rows.Count > 0 Then
+                        If idents <> "" Then idents += ","
                         For Each id As DataGridViewRow In dgvDestino.Rows
                             idents += id.Cells(1).Value.ToString.Trim + ","
                         Next

@@ -195,6 +195,7 @@ Partial Public Class FrmGen22
     Private Sub ToolStripButton13_Click(sender As Object, e As EventArgs) Handles ToolStripButton13.Click
         DejarMensajeEnModoDepuracion()
         Dim iResp As Integer
+        Dim bCierraPanel As Boolean = Me.rdbSemana.Checked
         If Me.txtPwd.Text > "" Then
             iResp = Me.iCLSLlenaControl.AutorizaProceso(Me.txtPwd.Text, PROCESO_CIERRE)
             ' From AutorizaProceso, 0 means authorized and 1 means the user lacks the privilege.
@@ -215,19 +216,23 @@ Partial Public Class FrmGen22
                     If Me.txtFolCerr.Text <> "" Then
                         If MsgBox("Realmente deseas cerrar este folio... una vez realizada la operación no podras realizar cambios a este folio", vbYesNo + vbExclamation) = vbYes Then
                             Dim lFolio As Long
-                            ' A folio that is not numeric is silently skipped, but the panel still
-                            ' closes below.
+                            ' A folio that is not numeric is skipped, and the panel stays open below.
                             If Long.TryParse(Me.txtFolCerr.Text.Trim, lFolio) Then
                                 Me.iClsManttoTablas.operacion("update tblcapturaoper set idmolde=2 where folio=" & lFolio)
+                                bCierraPanel = True
                             End If
+                        Else
+                            bCierraPanel = True
                         End If
                     Else
                         MsgBox("Introduce el folio", vbExclamation)
                     End If
                 End If
-                Me.pnlCerrar.Visible = False
-                Me.grbEncabezado.Enabled = True
-                Me.tstMenu.Enabled = True
+                If bCierraPanel Then
+                    Me.pnlCerrar.Visible = False
+                    Me.grbEncabezado.Enabled = True
+                    Me.tstMenu.Enabled = True
+                End If
             Else
                 If iResp = 1 Then
                     Me.iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El usuario no tiene privilegios para realizar esta operación", 30)

@@ -604,6 +604,10 @@ Public Class ConfiguracionTests
                 Assert.True(frm30.chkVisializa.Checked)
                 Assert.Equal("* Nuevo reporte de saldos", frm30.lbl01.Text)
                 Assert.Contains(" - Corrige la fecha del pedido", frm30.txtNovedades.Text)
+                ' Quitar "mostrar al inicio" reescribe version.txt con sus líneas (antes perdía las dos primeras).
+                frm30.chkVisializa.Checked = False
+                Llama(frm30, "chkVisializa_Click", frm30, EventArgs.Empty)
+                Assert.Equal({"no", "ver 6.0.4 prueba", "* Nuevo reporte de saldos"}, IO.File.ReadAllLines(version).Take(3).ToArray())
             End Using
         Finally
             t.Stop()

@@ -314,11 +314,19 @@ Public Class PlaneacionTests
     <Fact>
     Public Sub CalendarioMuestraLaOrdenPlaneada()
         AbreEmpresaDemo()
-        Sql("DELETE FROM planea_produccion WHERE orden=9501")
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9501, 9502)")
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9550")
         Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9550, 'PT9550', 'PRODUCTO PLANEACION')")
+        ' El mismo producto en otra orden (9502) con otra fecha de entrega; la 9501 con su máquina y su molde.
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, sufijo, cnombrep01, tinicial, tfinal, cfechaex01, tipodoc, seriedoc) " &
+            "VALUES ('0', 'PT9550', 9550, 1, 9502, 'A001', '1', 'PRODUCTO PLANEACION', 1, 2, @p0, 'OP', '')", New Date(2030, 3, 15))
         Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, sufijo, cnombrep01, tinicial, tfinal, cfechaex01, tipodoc, seriedoc) " &
             "VALUES ('0', 'PT9550', 9550, 1, 9501, 'A001', '1', 'PRODUCTO PLANEACION', 1, 2, @p0, 'OP', '')", New Date(2030, 2, 20))
+        Sql("UPDATE planea_produccion SET maquina='MAQ9501', molde='MOL9501' WHERE orden=9501")
+        Sql("DELETE FROM maquinas WHERE clave='MAQ9501'")
+        Sql("DELETE FROM moldes WHERE codigo_m='MOL9501'")
+        Sql("INSERT INTO maquinas (clave, nombre) VALUES ('MAQ9501', 'MAQUINA 9501')")
+        Sql("INSERT INTO moldes (id_molde, codigo_m, nombre, n_cav) VALUES (9501, 'MOL9501', 'MOLDE 9501', 2)")
         Dim avisos As New List(Of String)
         Using t As Timer = CierraAvisos(avisos), frm As New FrmGen13
             frm.Show()
@@ -335,8 +343,13 @@ Public Class PlaneacionTests
             ' Pendiente: al llenar el combo de productos la forma muestra "Index was out of range" (origen sin ubicar).
             Assert.DoesNotContain(avisos, Function(a) a.Contains("NULL"))
             Assert.Equal("PT9550", ordenes.Rows(0).Cells("Codigo").Value.ToString.Trim)
+            ' La fecha de entrega es la de la orden elegida y el molde muestra su nombre (antes, el de la máquina).
+            Assert.Equal(CStr(New Date(2030, 2, 20)), CType(Campo(frm, "lblFE"), Label).Text)
+            Assert.StartsWith("MOLDE 9501-->", CType(Campo(frm, "txtoper"), TextBox).Text)
         End Using
-        Sql("DELETE FROM planea_produccion WHERE orden=9501")
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9501, 9502)")
+        Sql("DELETE FROM maquinas WHERE clave='MAQ9501'")
+        Sql("DELETE FROM moldes WHERE codigo_m='MOL9501'")
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9550")
     End Sub
 

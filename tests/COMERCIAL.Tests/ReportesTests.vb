@@ -25,7 +25,7 @@ Public Class ReportesTests
         AbreEmpresaDemo()
         Dim nombre As String = "Etiqueta" & Now.Day & "-" & Now.Month & "-" & Now.Year
         Dim avisos As New List(Of String)
-        LibroDelReporte("rpt9550", "*" & nombre,
+        LibroDelReporte("rpt9550", "*" & nombre & "_*_1",
             Sub()
                 Using t As Timer = CierraAvisos(avisos), frm As New FrmGen11
                     frm.TxtProd.Text = "PT001"
@@ -34,6 +34,8 @@ Public Class ReportesTests
                     Assert.Equal("PRODUCTO TERMINADO UNO", frm.txtNomProd.Text)
                     Llama(frm, "tsbImprimir_Click", frm, EventArgs.Empty)
                     Assert.Empty(avisos)
+                    ' Las 4 copias de la forma, cada una con su libro (antes 3, todas con el mismo nombre del día).
+                    Assert.Equal(4, IO.Directory.GetFiles(Environment.CurrentDirectory, "*" & nombre & "_*.xlsx", IO.SearchOption.AllDirectories).Length)
                 End Using
             End Sub,
             Sub(libro)

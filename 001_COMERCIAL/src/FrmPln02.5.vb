@@ -24,7 +24,7 @@ Partial Public Class FrmPln02
                 dtsFolios = ICLSDevuelveDts.DevuelveDTS("IIF(seriedoc='', LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc)), LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+RTRIM(LTRIM(seriedoc))) as LOTE,cfechaex01,padre,S.estado,CIDMOVIM01,CANCEL_VIR,CODIGO,ORDEN,FOLIO,IDENT,SERIEDOC", "seguimiento S inner join planea_produccion PP on (S.cfolio=PP.orden and s.tipodoc=pp.tipodoc and s.SERIE=pp.SERIEDOC)", "where padre='0' and s.estado=" & iEstadoComp & " and pp.serie=1 and partida=VAL(SUBSTR(folio,2)) and pp.bcierrecos <> .T.", ModConstantes.EnumBaseDatos.BD_COMPAC).Tables(0)
 
             Else
-                dtsFolios = ICLSDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc IS NULL or SERIEDOC='')  THEN LTRIM(RTRIM(str(orden)+folio+'->'+PP.tipodoc)) ELSE LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as LOTE,cfechaex01,padre,S.estado,CIDMOVIM01,CANCEL_VIR,CODIGO,ORDEN,FOLIO,IDENT,SERIEDOC", "seguimiento S inner join planea_produccion PP on (S.cfolio=PP.orden and s.tipodoc=pp.tipodoc and s.SERIE=pp.SERIEDOC)", "where padre='0' and s.estado=" & iEstadoComp & " and pp.serie=1 and partida=convert(numeric,SUBSTRING(folio,2,2)) and pp.bcierrecos <> 1", 0).Tables(0)
+                dtsFolios = ICLSDevuelveDts.DevuelveDTS("CASE WHEN (seriedoc IS NULL or SERIEDOC='')  THEN LTRIM(RTRIM(str(orden)+folio+'->'+PP.tipodoc)) ELSE LTRIM(RTRIM(str(orden)))+RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(PP.tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END as LOTE,cfechaex01,padre,S.estado,CIDMOVIM01,CANCEL_VIR,CODIGO,ORDEN,FOLIO,IDENT,SERIEDOC", "seguimiento S inner join planea_produccion PP on (S.cfolio=PP.orden and s.tipodoc=pp.tipodoc and s.SERIE=pp.SERIEDOC)", "where padre='0' and s.estado=" & iEstadoComp & " and pp.serie=1 and partida=convert(numeric,SUBSTRING(folio,2,LEN(folio))) and pp.bcierrecos <> 1", 0).Tables(0)
 
             End If
 
@@ -87,7 +87,7 @@ Partial Public Class FrmPln02
             cboOrdenP.ValueMember = "LOTE"
             sTipoLote = Trim(cboOrdenP.SelectedValue)
             If sTipoLote.Contains("_") Then
-                sTipoLote = sTipoLote.Substring(sTipoLote.IndexOf(">") + 2, 1).Trim
+                sTipoLote = sTipoLote.Substring(sTipoLote.IndexOf(">") + 1).Split("_"c)(0).Trim
             Else
                 sTipoLote = sTipoLote.Substring(sTipoLote.IndexOf(">") + 1).Trim
             End If
@@ -141,7 +141,7 @@ Partial Public Class FrmPln02
                     If Microsoft.VisualBasic.Right(sLote, 1) <> "X" Then
 
                         Dim slote2 As String = sLote
-                        slote2 = slote2.Substring(slote2.IndexOf(">") + 2)
+                        slote2 = slote2.Substring(slote2.IndexOf(">") + 1)
                         dtsMov = ICLSDevuelveDts.DevuelveDTS("Clave, Ident", "tblconceptostk TC inner join seguimiento S on TC.ident=S.estado", " where S.cFolio=" & sOrden & " and ctipodoc=10 and S.tipodoc='" & TextoSql(slote2) & "' and S.serie='" & TextoSql(txtSerieDoc.Text) & "' and s.partida=" & iFolio, 0).Tables(0)
 
                         If dtsMov.Rows.Count >= 1 Then

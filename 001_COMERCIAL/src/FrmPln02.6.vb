@@ -31,9 +31,9 @@ Partial Public Class FrmPln02
             End If
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                RESERVADO = ICLSDevuelveDts.DevuelveValor("SUM(PRODUCIR)", "planea_produccion", "WHERE IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))='" & cboOrdenP.Text.Trim & "' AND IDPRODU01=" & Idprodu01 & " AND CANCEL_VIR =" & canceladas & " AND proceso='" & Proceso & "'", "S")
+                RESERVADO = ICLSDevuelveDts.DevuelveValor("SUM(PRODUCIR)", "planea_produccion", "WHERE IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))='" & cboOrdenP.Text.Trim.Replace("'", "''") & "' AND IDPRODU01=" & Idprodu01 & " AND CANCEL_VIR =" & canceladas & " AND proceso='" & Proceso & "'", "S")
             Else
-                RESERVADO = ICLSDevuelveDts.DevuelveValor("SUM(PRODUCIR)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ='" & cboOrdenP.Text.Trim & "' AND IDPRODU01=" & Idprodu01 & " AND CANCEL_VIR =" & canceladas & " AND proceso='" & Proceso & "'", "S")
+                RESERVADO = ICLSDevuelveDts.DevuelveValor("SUM(PRODUCIR)", "planea_produccion", "where CASE WHEN (seriedoc='' or seriedoc IS NULL) THEN RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)) ELSE RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)) END ='" & cboOrdenP.Text.Trim.Replace("'", "''") & "' AND IDPRODU01=" & Idprodu01 & " AND CANCEL_VIR =" & canceladas & " AND proceso='" & Proceso & "'", "S")
             End If
             If RESERVADO = "" Or RESERVADO = "NULL" Then
                 RESERVADO = 0
@@ -260,8 +260,8 @@ Partial Public Class FrmPln02
 
             Dim cve_molde As String
             Dim cve_maq As String
-            cve_molde = ICLSDevuelveDts.DevuelveValor("id_molde", "moldes", "WHERE codigo_m='" & cboMolde.Text.Trim & "'", "S")
-            cve_maq = cboMaquina.Text.Trim
+            cve_molde = ICLSDevuelveDts.DevuelveValor("id_molde", "moldes", "WHERE codigo_m='" & cboMolde.Text.Trim.Replace("'", "''") & "'", "S")
+            cve_maq = cboMaquina.Text.Trim.Replace("'", "''")
             Dim ft As String = ICLSDevuelveDts.DevuelveValor("ftrabajo", "moldes_maquina", "WHERE idprodu01=" & Idprodu01 & " AND cve_molde=" & cve_molde & " AND cve_maq='" & cve_maq & "'", "S").Trim
 
             If ft = "3" Then

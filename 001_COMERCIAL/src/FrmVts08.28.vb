@@ -293,19 +293,20 @@ Partial Public Class FrmVts08
                 lswDoctos.Items.Clear()
 
                 Dim directorio As DirectoryInfo = New DirectoryInfo(rutaOrigen)
-                If Directory.Exists("C:\Temporal") = False Then
-                    Directory.CreateDirectory("C:\Temporal")
+                Dim sTemp As String = Path.Combine(Path.GetTempPath(), "Temporal_" & Guid.NewGuid().ToString("N"))
+                If Directory.Exists(sTemp) = False Then
+                    Directory.CreateDirectory(sTemp)
                 End If
 
                 For Each archivo As FileInfo In directorio.GetFiles()
                     If archivo.Name.Contains("-") = True Then
                         If archivo.Name.Substring(0, archivo.Name.LastIndexOf("-")) = txtFolio.Text Then
-                            archivo.CopyTo("C:\Temporal\" & archivo.Name)
+                            archivo.CopyTo(Path.Combine(sTemp, archivo.Name))
                         End If
                     End If
                 Next
 
-                Dim directorio2 As DirectoryInfo = New DirectoryInfo("C:\Temporal")
+                Dim directorio2 As DirectoryInfo = New DirectoryInfo(sTemp)
 
                 For Each archivo As FileInfo In directorio2.GetFiles()
                     Dim icono As System.Drawing.Icon = SystemIcons.WinLogo
@@ -319,7 +320,7 @@ Partial Public Class FrmVts08
                     lswDoctos.Items.Add(lvi)
                 Next
 
-                Shell("cmd.exe /c rmdir /s /q C:\Temporal", vbHide)
+                Shell("cmd.exe /c rmdir /s /q """ & sTemp & """", vbHide)
             End If
         End If
 

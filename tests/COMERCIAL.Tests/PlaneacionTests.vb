@@ -26,6 +26,42 @@ Public Class PlaneacionTests
         Assert.Equal("2", partes(4))
     End Sub
 
+    ' Trabajo: Planeación (FrmPln02) carga las órdenes al abrir (cargarDatos, en segundo plano). La forma
+    ' no se arma aquí (runtime de protección): se corre la carga sobre una instancia sin diseño. Una
+    ' orden con folio X (sin seguimiento) se agrega a la lista; su ASIGNA_T 'FALSE' no cabía en la
+    ' columna numérica y la carga paraba en un aviso.
+    <Fact>
+    Public Sub PlaneacionCargaLaOrdenConFolioX()
+        AbreEmpresaDemo()
+        BorraOrdenX()
+        Sql("INSERT INTO procesos (clave, nombre) VALUES ('P9581', 'PROCESO 9581')")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, proceso, estado, cantidad, bcierrecos) " &
+            "VALUES (9581, 'X01', 'OP', '', '0', 'PT001', 1, 1, 'P9581', 0, 2.5, 0)")
+        Try
+            Dim frm As FrmPln02 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmPln02)), FrmPln02)
+            GC.SuppressFinalize(frm)
+            Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+            GetType(FrmPln02).GetField("ICLSDevuelveDts", banderas).SetValue(frm, New CLSdevuelveDts)
+            GetType(FrmPln02).GetField("ICLSLlenaControl", banderas).SetValue(frm, New CLSLlenaControl)
+            GetType(FrmPln02).GetField("sIdConcep", banderas).SetValue(frm, "2")
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Llama(frm, "cargarDatos")
+            End Using
+            Assert.Empty(avisos)
+            Dim fila As DataRow = CType(Campo(frm, "dttPlaneaProd"), DataTable).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ORDEN")) = 9581)
+            Assert.Equal("X01", Trim(fila("FOLIO")))
+            Assert.Equal(0, CInt(fila("ASIGNA_T")))
+        Finally
+            BorraOrdenX()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraOrdenX()
+        Sql("DELETE FROM planea_produccion WHERE orden=9581 AND folio='X01'")
+        Sql("DELETE FROM procesos WHERE clave='P9581'")
+    End Sub
+
     <Fact>
     Public Sub PedidoAgrupadoNoAceptaPartidasConFechaMayorALaDeEntrega()
         Using frm As New FRMPLN04

@@ -62,6 +62,47 @@ Public Class PlaneacionTests
         Sql("DELETE FROM procesos WHERE clave='P9581'")
     End Sub
 
+    ' Trabajo: Planeación, Tiempo Extra (FrmPln02; panel de tiempos abierto para tiempo extra, tipo 2),
+    ' sobre una instancia sin diseño. Guardar 1.5 horas deja en la lista y en el total el tiempo extra
+    ' de la orden, no su tiempo muerto (4 horas).
+    <Fact>
+    Public Sub TiempoExtraGuardadoSeQuedaEnLaLista()
+        AbreEmpresaDemo()
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
+        BorraTiempos()
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9582, 'PNOP', 'Paro 9582', 70), (9583, 'PNOP', 'Extra 9583', 72)")
+        Sql("INSERT INTO tiempome (identpp, tipo, fecha, horas, identtc) VALUES (9582, 1, '2030-01-07', 4, 9582)")
+        Try
+            Dim frm As FrmPln02 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmPln02)), FrmPln02)
+            GC.SuppressFinalize(frm)
+            Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+            GetType(FrmPln02).GetField("ICLSDevuelveDts", banderas).SetValue(frm, New CLSdevuelveDts)
+            GetType(FrmPln02).GetField("IClsManttoTablas", banderas).SetValue(frm, New ClsManttoTablas)
+            GetType(FrmPln02).GetField("bTiempoME", banderas).SetValue(frm, CByte(2))
+            frm.grdPartidas = New DataGridView
+            frm.grdPartidas.Columns.Add("IDENT", "IDENT")
+            frm.grdPartidas.Rows.Add(New Object() {9582})
+            frm.grdPartidas.CurrentCell = frm.grdPartidas(0, 0)
+            frm.dgvTiemposMuertos = New DataGridView
+            frm.dtpTiempoME = New DateTimePicker With {.Value = New Date(2030, 1, 8)}
+            frm.cboTiempoMuerto = New ComboBox With {.BindingContext = New BindingContext, .ValueMember = "ident",
+                .DataSource = Sql("SELECT descrip, ident FROM tblconceptostk WHERE ident=9583 AND ctipodoc=72")}
+            frm.txtTiempoME = New TextBox With {.Text = "1.5"}
+            GetType(FrmPln02).GetProperty("txtTotalTME", banderas).SetValue(frm, New TextBox)
+            Llama(frm, "tstGuardar_Click", Nothing, EventArgs.Empty)
+            Dim lista As DataTable = CType(frm.dgvTiemposMuertos.DataSource, DataTable)
+            Assert.Equal(1.5D, CDec(lista.Rows.Cast(Of DataRow).Single()("Horas")))
+            Assert.Equal("1.50", CType(Campo(frm, "txtTotalTME"), TextBox).Text)
+        Finally
+            BorraTiempos()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraTiempos()
+        Sql("DELETE FROM tiempome WHERE identpp=9582")
+        Sql("DELETE FROM tblconceptostk WHERE ident IN (9582, 9583) AND ctipodoc IN (70, 72)")
+    End Sub
+
     <Fact>
     Public Sub PedidoAgrupadoNoAceptaPartidasConFechaMayorALaDeEntrega()
         Using frm As New FRMPLN04

@@ -172,7 +172,7 @@ Partial Public Class FrmGen08
             For i = 0 To lDgvPermisos.Count - 1
                 lsPermisos = ""
                 For j = 0 To lDgvPermisos.Item(i).RowCount - 3
-                    If lDgvPermisos.Item(i).Item(2, j).Value = "1" Then
+                    If lDgvPermisos.Item(i).Item(4, j).Value = "1" Then
                         lsPermisos = lsPermisos & lDgvPermisos.Item(i).Item(0, j).Value & ","
                     End If
                 Next

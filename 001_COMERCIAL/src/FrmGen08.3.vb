@@ -260,6 +260,7 @@ Partial Public Class FrmGen08
         dtCatPlaneacion.AcceptChanges()
 
         'Para Ingeniería
+        dgvCatIngenieria.DataSource = dtCatIngenieria
         ICLSLlenaControl.TrimDataGridView(dgvCatIngenieria)
         dtCatIngenieria.AcceptChanges()
 

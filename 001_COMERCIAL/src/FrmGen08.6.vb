@@ -204,7 +204,7 @@ Partial Public Class FrmGen08
             For Each trCatTesoreria In dtCatTesoreria.Rows
                 If trCatTesoreria.RowState = DataRowState.Added Then
                     identifica = 0
-                    identifica = CType(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE clave = 'T' AND ctipodoc = 40", "S"), Int16)
+                    identifica = CType(Val(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE clave = 'T' AND ctipodoc = 40", "S")), Int16)
 
                     StrSqlInsert = "INSERT INTO tblconceptostk VALUES(" & identifica + 1 & ", 'T', '" & trCatTesoreria("descrip").ToString().Replace("'", "''") & "', 'Tesoreria', 40" & ", 0)"
 

@@ -182,7 +182,7 @@ Partial Public Class FrmGen08
                 If ROW.RowState = DataRowState.Added Then
                     ' The max is read again for each added row, so every insert takes the id after
                     ' the previous one. IDmax is Int16, so this holds for idents up to 32767.
-                    IDmax = ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE clave = 'PNOP' AND ctipodoc = 70", "S")
+                    IDmax = Val(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE clave = 'PNOP' AND ctipodoc = 70", "S"))
                     ' These are positional VALUES, so they must match the column order of
                     ' tblconceptostk.
                     ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & IDmax + 1 & ", 'PNOP', '" & Replace(ROW("descrip").ToString, "'", "''") & "', 'Planeacion', 70, 0)")

@@ -22,7 +22,7 @@ Partial Public Class FrmGen08
                     Dim nuevo_i As Int16 = 0
                     Dim sMax As String = ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE ctipodoc = 91", "S").Trim()
                     If sMax <> "NULL" AndAlso sMax <> "" Then nuevo_i = CShort(sMax)
-                    ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & (nuevo_i + 1) & ", '" & row("clave") & "', ' ', 'Ingenieria', 91, 0)")
+                    ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & (nuevo_i + 1) & ", '" & SqlTexto(row("clave")) & "', ' ', 'Ingenieria', 91, 0)")
                 End If
                 If row.RowState = DataRowState.Modified Then
                     ICLSManttoTablas.operacion("UPDATE tblconceptostk SET clave = '" & SqlTexto(row("clave")) & "'" _

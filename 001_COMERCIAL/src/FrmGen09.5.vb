@@ -32,7 +32,7 @@ Partial Public Class FrmGen09
 
             If rdoProdMol.Checked = True Then
                 filtro = "((fecha_ini >= '" + dtpFechaIniProd.Text + "' AND fecha_ini <= '" + dtpFechaFinProd.Text + "') OR (fecha_fin >= '" + dtpFechaIniProd.Text + "' " +
-                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "')) AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
+                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "') OR (fecha_ini <= '" + dtpFechaIniProd.Text + "' AND fecha_fin >= '" + dtpFechaFinProd.Text + "')) AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
                 If chkTodosProcesos.Checked = 0 Then
                     filtro &= " AND proceso = '" & Trim(cmbProcesos.SelectedValue) & "'"
                 End If
@@ -52,7 +52,7 @@ Partial Public Class FrmGen09
                 ' Raw-material mode never applies the process filter or the maquina/molde checks,
                 ' and keeps only rows whose Turno_Manto is null.
                 filtro = "((fecha_ini >= '" + dtpFechaIniProd.Text + "' AND fecha_ini <= '" + dtpFechaFinProd.Text + "') OR (fecha_fin >= '" + dtpFechaIniProd.Text + "' " +
-                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "')) AND cancel_vir <> True AND (seccion = 1 OR seccion = 2)AND Turno_Manto Is Null "
+                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "') OR (fecha_ini <= '" + dtpFechaIniProd.Text + "' AND fecha_fin >= '" + dtpFechaFinProd.Text + "')) AND cancel_vir <> True AND (seccion = 1 OR seccion = 2)AND Turno_Manto Is Null "
             End If
 
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", Enumeraciones.CLASIFICACION_MSJ.NORMAL)

@@ -264,6 +264,72 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' FrmGen08 no se arma en Mono: una instancia sin diseño con sus ayudantes de datos.
+    Private Shared Function Gen08SinDiseno() As FrmGen08
+        Dim frm As FrmGen08 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmGen08)), FrmGen08)
+        GC.SuppressFinalize(frm)
+        Asigna(frm, "ICLSDevuelveDts", New CLSdevuelveDts)
+        Asigna(frm, "ICLSManttoTablas", New ClsManttoTablas)
+        Return frm
+    End Function
+
+    ' Configuración general (FrmGen08; no se arma en Mono: instancia sin diseño con lo que lee Guardar de
+    ' ventas): un concepto de ventas (V) y uno de tesorería (T) con el mismo ident; la descripción del de
+    ' ventas cambia en la rejilla y se guarda: el de tesorería queda como estaba.
+    <Fact>
+    Public Sub ConceptoDeVentasEditadoEnFrmGen08NoCambiaElDeTesoreria()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblconceptostk WHERE ident = 9581 AND ctipodoc = 40")
+        Sql("INSERT INTO tblconceptostk(ident, clave, descrip, depto, ctipodoc, valida) VALUES (9581, 'V', 'MOTIVO 9581', 'Ventas', 40, 0), (9581, 'T', 'CAJA 9581', 'Tesoreria', 40, 0)")
+        Dim config As DataTable = Sql("SELECT ident, ctipodoc, valor, validar FROM tblconfiguraciontk WHERE ident IN (12, 16, 18)")
+        Try
+            Dim frm As FrmGen08 = Gen08SinDiseno()
+            Dim ventas As DataTable = Sql("SELECT descrip, ident, depto FROM tblconceptostk WHERE clave = 'V' AND ctipodoc = 40")
+            ventas.Rows.Cast(Of DataRow).Single(Function(r) CInt(r("ident")) = 9581)("descrip") = "MOTIVO NUEVO"
+            Asigna(frm, "dtCatVentas", ventas)
+            Asigna(frm, "dtCatVCierreP", ventas.Clone())
+            For Each casilla In {"chkOrdenCompra", "chkValStock", "rdbAdmin"}
+                frm.GetType().GetProperty(casilla, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, If(casilla = "rdbAdmin", New RadioButton, New CheckBox))
+            Next
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Llama(frm, "GuardarCatVentas")
+            End Using
+            Assert.Empty(avisos)
+            Assert.Equal({"T:CAJA 9581", "V:MOTIVO NUEVO"}, Sql("SELECT clave, descrip FROM tblconceptostk WHERE ident = 9581 AND ctipodoc = 40 ORDER BY clave").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim & ":" & CStr(r(1)).Trim).ToArray())
+        Finally
+            Sql("DELETE FROM tblconceptostk WHERE ident = 9581 AND ctipodoc = 40")
+            For Each r As DataRow In config.Rows
+                Sql("UPDATE tblconfiguraciontk SET valor = @p0, validar = @p1 WHERE ident = @p2 AND ctipodoc = @p3", r("valor"), r("validar"), r("ident"), r("ctipodoc"))
+            Next
+        End Try
+    End Sub
+
+    ' FrmGen08: el primer concepto de tesorería (ninguno con clave T) se agrega en la rejilla y se guarda con ident 1.
+    <Fact>
+    Public Sub PrimerConceptoDeTesoreriaEnFrmGen08SeGuarda()
+        AbreEmpresaDemo()
+        Dim antes As DataTable = Sql("SELECT ident, clave, descrip, depto, ctipodoc, valida FROM tblconceptostk WHERE clave = 'T' AND ctipodoc = 40")
+        Sql("DELETE FROM tblconceptostk WHERE clave = 'T' AND ctipodoc = 40")
+        Try
+            Dim frm As FrmGen08 = Gen08SinDiseno()
+            Dim tesoreria As DataTable = Sql("SELECT descrip, ident, depto FROM tblconceptostk WHERE clave = 'T' AND ctipodoc = 40")
+            tesoreria.Rows.Add("BANCO 9582")
+            Asigna(frm, "dtCatTesoreria", tesoreria)
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Llama(frm, "GuardarCatTesoreria")
+            End Using
+            Assert.Empty(avisos)
+            Assert.Equal({"1:BANCO 9582"}, Sql("SELECT ident, descrip FROM tblconceptostk WHERE clave = 'T' AND ctipodoc = 40").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CStr(r(1)).Trim).ToArray())
+        Finally
+            Sql("DELETE FROM tblconceptostk WHERE clave = 'T' AND ctipodoc = 40")
+            For Each r As DataRow In antes.Rows
+                Sql("INSERT INTO tblconceptostk(ident, clave, descrip, depto, ctipodoc, valida) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", r.ItemArray)
+            Next
+        End Try
+    End Sub
+
     ' Accesos directos (MenuPrinovio: Modificar, pasar opciones, ▼, Guardar en tksmenu) y los botones
     ' tst1…tst8 de la ventana principal que ClsAEM arma con ellos.
     <Fact>

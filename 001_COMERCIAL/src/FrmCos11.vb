@@ -173,7 +173,7 @@ Public Class FrmCos11
                     Dim itbmovimientos_pro As DataTable
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                         ' The order text already has its quotes doubled by the key built above.
-                        itbmovimientos_pro = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01", "mgw10010", "where CTEXTOEX01='" & cadenasep(0).ToString & "' and CIDDOCUMENTODE=32 and cidprodu01=" & cadenasep(1), 5).Tables(0)
+                        itbmovimientos_pro = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01", "mgw10010", "where CTEXTOEX01='" & cadenasep(0).ToString & "' and CIDDOCUM02=32 and cidprodu01=" & cadenasep(1), 5).Tables(0)
                     Else
                         itbmovimientos_pro = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO", "admMovimientos", "where CTEXTOEXTRA1='" & cadenasep(0).ToString & "' and CIDDOCUMENTODE=32 and cidproducto=" & cadenasep(1), 5).Tables(0)
                     End If

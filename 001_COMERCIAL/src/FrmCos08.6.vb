@@ -65,6 +65,7 @@ Partial Public Class FrmCos08
                 Dim InventroIdMovimiento As String = dgvProrrateo.Item(iCLSGrid.iEdit.Movimiento, i).Value
                 Dim NuevoCostoUnitario As String = CDbl(dgvProrrateo.Item(iCLSGrid.iEdit.CostoNuevo, i).Value / CDbl(dgvProrrateo.Item(iCLSGrid.iEdit.CantidadNuevo, i).Value)) + CDbl(dgvProrrateo.Item(iCLSGrid.iEdit.CostoActual, i).Value)
                 'UPDATE CIMPRESO
+                Dim sImpreso As String = iCLSdevuelveDts.DevuelveValor("cimpreso", IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10008", "admDocumentos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "WHERE ciddocum01=", "WHERE CIDDOCUMENTO=") & dgvProrrateo.Item(iCLSGrid.iEdit.IdDocto, i).Value, "I")
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=0 WHERE ciddocum01=" & dgvProrrateo.Item(iCLSGrid.iEdit.IdDocto, i).Value)
                 Else
@@ -107,9 +108,9 @@ Partial Public Class FrmCos08
                 End If
                 'UPDATE CIMPRESO
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=1 WHERE ciddocum01=" & dgvProrrateo.Item(iCLSGrid.iEdit.iddocto, i).Value)
+                    iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=" & sImpreso & " WHERE ciddocum01=" & dgvProrrateo.Item(iCLSGrid.iEdit.iddocto, i).Value)
                 Else
-                    iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=" & dgvProrrateo.Item(iCLSGrid.iEdit.iddocto, i).Value)
+                    iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=" & sImpreso & " WHERE CIDDOCUMENTO=" & dgvProrrateo.Item(iCLSGrid.iEdit.iddocto, i).Value)
                 End If
             Next
             iclsFuncionesSDK.terminaSDK()

@@ -196,6 +196,7 @@ Partial Public Class FrmCos08
             Dim dtsProdMov As DataTable
             Dim codigo As String
             Dim existencia As String
+            Dim sImpreso As String
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
 
@@ -204,10 +205,12 @@ Partial Public Class FrmCos08
                 ' 0 of the result is used, and an empty result makes that indexing throw.
                 dtsProdMov = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,M08.CIDDOCUM01", "mgw10010 M10 inner join mgw10005 M05 on M10.CIDPRODU01=M05.CIDPRODU01 inner join mgw10008 M08 on M10.CIDDOCUM01=M08.CIDDOCUM01", "where M10.CTEXTOEX01='" & Replace(Convert.ToString(dgvConsulta(1, i).Value), "'", "''") & "' and CCODIGOP01='" & Replace(Convert.ToString(dgvConsulta(2, i).Value), "'", "''") & "'", 0).Tables(0)
                 ' The document's printed flag is cleared before the SDK changes the entry cost. It
-                ' is set back to 1 only after a successful call, so an SDK error leaves it at 0.
+                ' is set back to its earlier value only after a successful call, so an SDK error leaves it at 0.
+                sImpreso = iCLSdevuelveDts.DevuelveValor("cimpreso", "mgw10008", "WHERE ciddocum01=" & dtsProdMov(0)(1), "I")
                 iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=0 WHERE ciddocum01=" & dtsProdMov(0)(1))
             Else
                 dtsProdMov = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,M08.CIDDOCUMENTO", "admMovimientos M10 inner join admProductos M05 on M10.CIDPRODUCTO=M05.CIDPRODUCTO inner join admDocumentos M08 on M10.CIDDOCUMENTO=M08.CIDDOCUMENTO", "where M10.CTEXTOEXTRA1='" & Replace(Convert.ToString(dgvConsulta(1, i).Value), "'", "''") & "' and CCODIGOPRODUCTO='" & Replace(Convert.ToString(dgvConsulta(2, i).Value), "'", "''") & "'", 0).Tables(0)
+                sImpreso = iCLSdevuelveDts.DevuelveValor("CIMPRESO", "admDocumentos", "WHERE CIDDOCUMENTO=" & dtsProdMov(0)(1), "I")
                 iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=0 WHERE CIDDOCUMENTO=" & dtsProdMov(0)(1))
             End If
 
@@ -230,9 +233,9 @@ Partial Public Class FrmCos08
             iclsFuncionesSDK.terminaSDK()
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=1 WHERE ciddocum01=" & dtsProdMov(0)(1))
+                iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=" & sImpreso & " WHERE ciddocum01=" & dtsProdMov(0)(1))
             Else
-                iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=" & dtsProdMov(0)(1))
+                iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=" & sImpreso & " WHERE CIDDOCUMENTO=" & dtsProdMov(0)(1))
 
             End If
         Next

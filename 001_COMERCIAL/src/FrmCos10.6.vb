@@ -4,6 +4,7 @@ Partial Public Class FrmCos10
     Private Sub tsbGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbGuardar.Click
         Dim bSDKIniciado As Boolean = False
         Dim sDocImpreso As String = Nothing
+        Dim sImpreso As String = "1"
         Try
             Dim sFechaOrden As String
             Dim sCodigo, sCodProd, sCodMov As String
@@ -77,7 +78,7 @@ Partial Public Class FrmCos10
                         rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,ciddocumento", "admMovimientos", "where CIDDOCUMENTODE=32 and CTEXTOEXTRA1='" & lstDistribucion(i).orden & "' and CIDPRODUCTO=" & sCodProd, 0).Tables(0)
                     End If
                     For j As Integer = 0 To rs.Rows.Count - 1
-
+                        sImpreso = iCLSdevuelveDts.DevuelveValor("cimpreso", IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10008", "admDocumentos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "WHERE ciddocum01=", "WHERE CIDDOCUMENTO=") & rs(j)(1), "I")
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             Call iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=0 WHERE ciddocum01=" & rs(j)(1))
                         Else
@@ -100,9 +101,9 @@ Partial Public Class FrmCos10
                         End If
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            Call iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=1 WHERE ciddocum01=" & rs(j)(1))
+                            Call iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=" & sImpreso & " WHERE ciddocum01=" & rs(j)(1))
                         Else
-                            Call iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=" & rs(j)(1))
+                            Call iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=" & sImpreso & " WHERE CIDDOCUMENTO=" & rs(j)(1))
                         End If
                         sDocImpreso = Nothing
 
@@ -222,9 +223,9 @@ Partial Public Class FrmCos10
         Catch ex As Exception
             If sDocImpreso IsNot Nothing Then
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    Call iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=1 WHERE ciddocum01=" & sDocImpreso)
+                    Call iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=" & sImpreso & " WHERE ciddocum01=" & sDocImpreso)
                 Else
-                    Call iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=1 WHERE CIDDOCUMENTO=" & sDocImpreso)
+                    Call iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=" & sImpreso & " WHERE CIDDOCUMENTO=" & sDocImpreso)
                 End If
             End If
             If bSDKIniciado Then iclsFuncionesSDK.terminaSDK()

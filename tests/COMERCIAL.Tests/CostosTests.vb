@@ -143,6 +143,37 @@ Public Class CostosTests
         Sql("DELETE FROM procesos WHERE id_pross IN (@p0, @p1)", 9700, 9701)
     End Sub
 
+    ' Regla (FrmCos15): Guardar dos veces deja el proceso del centro CC9703 una sola vez; quitarlo
+    ' del grid (tecla y Sí) no toca al centro CC9704, que usa el mismo proceso.
+    <Fact>
+    Public Sub CentroDeCostoGuardadoDosVecesYQuitarSoloLoSuyo()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblconcepgastosprinovio WHERE codconcep IN (@p0, @p1)", "CC9703", "CC9704")
+        Sql("DELETE FROM procesos WHERE id_pross = @p0", 9703)
+        Sql("INSERT INTO procesos (id_pross, clave, nombre) VALUES (@p0, 'C9703', 'PROCESO COSTOS 9703')", 9703)
+        Sql("INSERT INTO tblconcepgastosprinovio (codconcep, nomconcep, tipogasto, estado, idproceso, tipo) VALUES ('CC9704', 'CENTRO 9704', 0, 0, 9703, 1)")
+        Dim avisos As New List(Of String)
+        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos15
+            frm.sTipoCentro = "PROD"
+            frm.Show()
+            frm.txtCodigoP.Text = "CC9703"
+            frm.txtNombreP.Text = "CENTRO 9703"
+            frm.cmbProcesos.SelectedValue = 9703
+            If frm.DgvGastos.Rows.Count = 0 Then Llama(frm, "cmbProcesos_SelectedIndexChanged", frm, EventArgs.Empty)
+            frm.tstAnalizar.PerformClick()
+            frm.tstAnalizar.PerformClick()
+            Assert.Equal(1, Sql("SELECT 1 FROM tblconcepgastosprinovio WHERE codconcep = 'CC9703'").Rows.Count)
+            frm.DgvGastos.CurrentCell = frm.DgvGastos.Rows(0).Cells(0)
+            Using ContestaSi(avisos)
+                Llama(frm, "DgvGastos_KeyUp", frm.DgvGastos, New KeyEventArgs(Keys.Down))
+            End Using
+        End Using
+        Assert.Equal(0, Sql("SELECT 1 FROM tblconcepgastosprinovio WHERE codconcep = 'CC9703'").Rows.Count)
+        Assert.Equal(1, Sql("SELECT 1 FROM tblconcepgastosprinovio WHERE codconcep = 'CC9704'").Rows.Count)
+        Sql("DELETE FROM tblconcepgastosprinovio WHERE codconcep = 'CC9704'")
+        Sql("DELETE FROM procesos WHERE id_pross = @p0", 9703)
+    End Sub
+
     ' Regla: sin proceso asignado el centro no se guarda.
     <Fact>
     Public Sub CentroDeCostoSinProcesoNoSeGuarda()
@@ -664,6 +695,32 @@ Public Class CostosTests
         Assert.Equal(1200.0, CDbl(Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO = 9740")(0)(0)))
         Assert.Equal(0, Sql("SELECT 1 FROM tblDistribucion WHERE folio = 9740").Rows.Count)
         Assert.Equal(0, Sql("SELECT 1 FROM tblmovcostos WHERE ordprod = 'OP9740'").Rows.Count)
+        BorraDistribucion()
+    End Sub
+
+    ' Regla (FrmCos11): la orden OP9740 tiene dos entradas del producto (1500 y 800, la segunda en
+    ' un documento sin imprimir); al eliminar el folio cada una pierde los 300 distribuidos (1200 y
+    ' 500) y el documento sin imprimir sigue sin imprimir.
+    <Fact>
+    Public Sub FolioConDosEntradasRevierteCadaUna()
+        AbreEmpresaDemo()
+        SiembraDistribucion(1)
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = 9741")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO = 9741")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9741, 32, 9741, 1, 0)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9741, 9741, 32, 9740, 4, 800, 'OP9740')")
+        Dim avisos As New List(Of String)
+        Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmCos11
+            frm.Show()
+            frm.txtFolio.Text = "9740"
+            Llama(frm, "llenar_Prorrateo")
+            frm.tsbGuardar.PerformClick()
+        End Using
+        Assert.Equal("La transación se realizo de forma exitosa", avisos.Last())
+        Assert.Equal({1200D, 500D}, Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO IN (9740, 9741) ORDER BY CIDMOVIMIENTO").AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
+        Assert.Equal({1, 0}, Sql("SELECT CIMPRESO FROM admDocumentos WHERE CIDDOCUMENTO IN (9740, 9741) ORDER BY CIDDOCUMENTO").AsEnumerable().Select(Function(r) CInt(r(0))).ToArray())
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = 9741")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO = 9741")
         BorraDistribucion()
     End Sub
 

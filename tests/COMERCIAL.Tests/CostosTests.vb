@@ -251,6 +251,32 @@ Public Class CostosTests
         Sql("DELETE FROM tblgextras WHERE codgtoext IN (@p0, @p1)", "G9701", "G9702")
     End Sub
 
+    ' Trabajo (FrmCos13): Eliminar el gasto G9703 lo borra con su monto del mes y deja en la
+    ' bitácora su renglón del grid como eliminado.
+    <Fact>
+    Public Sub GastoIndirectoSeEliminaYQuedaEnLaBitacora()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9703'")
+        Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, iunigtoext, tipogasto, ctacargo, ctaabono, tipo) VALUES ('G9703', 'GAS PRUEBA', 0, 'GIF', '5103', '2103', 'V')")
+        Sql("INSERT INTO tblmonext (monto, fecha, idgtoext, monto1) SELECT 75.5, @p0, idgtoext, 80 FROM tblgextras WHERE codgtoext = 'G9703'", Now.Date)
+        Dim bitacora As String = IO.Path.Combine(IO.Directory.GetCurrentDirectory(), "bitacora.csv")
+        Dim antes As Integer = If(IO.File.Exists(bitacora), IO.File.ReadAllLines(bitacora).Length, 0)
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = ContestaSi(avisos), t2 As Timer = CierraAvisos(avisos), frm As New FrmCos13
+                            frm.sTipoGasto = "GIF"
+                            frm.Show()
+                            frm.txtCodigo.Text = "G9703"
+                            frm.ToolStripButton2.PerformClick()
+                        End Using
+                    End Sub)
+        Assert.Equal("La transacción exitosa", avisos.Last())
+        Assert.Equal(0, Sql("SELECT 1 FROM tblgextras WHERE codgtoext = 'G9703'").Rows.Count)
+        Dim nuevas As String() = IO.File.ReadAllLines(bitacora).Skip(antes).ToArray()
+        Assert.Single(nuevas)
+        Assert.Contains("operación: Elimina, con los valores: G9703,GAS PRUEBA,5103,2103,", nuevas(0))
+    End Sub
+
     ' Trabajo: reporte "Prorrateo por orden" (FrmRpCos02), por folio del prorrateo CT 9701,
     ' Aceptar: el grid lleva el renglón prorrateado y el subtotal (cantidad × (nuevo − anterior)).
     <Fact>

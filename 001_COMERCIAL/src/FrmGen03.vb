@@ -222,7 +222,7 @@ Public Class FrmGen03
                 iTotalLote = 0
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            Me.Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, ex.Message)))
         End Try
 
     End Sub

@@ -172,7 +172,7 @@ Public Class FrmGen002_Busquedas
                     If sTipoSistema = "AdminPAQ" Then
                         GCodigo = ContieneDat.CurrentRow.Cells(0).Value
                         GDescripcion = ContieneDat.CurrentRow.Cells(1).Value
-                        Gidentificador = ContieneDat.CurrentRow.Cells(2).Value
+                        If ContieneDat.Columns.Count > 2 Then Gidentificador = ContieneDat.CurrentRow.Cells(2).Value
                     Else
                         If ContieneDat.CurrentRow.Cells(0).Value IsNot DBNull.Value Then
                             GCodigo = ContieneDat.CurrentRow.Cells(0).Value
@@ -181,7 +181,7 @@ Public Class FrmGen002_Busquedas
                         If ContieneDat.CurrentRow.Cells(1).Value IsNot DBNull.Value Then
                             GDescripcion = ContieneDat.CurrentRow.Cells(1).Value
                         End If
-                        If ContieneDat.CurrentRow.Cells(2).Value IsNot DBNull.Value Then
+                        If ContieneDat.Columns.Count > 2 AndAlso ContieneDat.CurrentRow.Cells(2).Value IsNot DBNull.Value Then
                             Gidentificador = ContieneDat.CurrentRow.Cells(2).Value
                         End If
                     End If

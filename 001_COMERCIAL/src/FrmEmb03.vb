@@ -283,7 +283,7 @@ Public Class FrmEmb03
             If dgvTransportes.CurrentCell IsNot Nothing And query <> "" Then
                 If txtTrans.Text <> dgvTransportes.Item(1, dgvTransportes.CurrentCell.RowIndex).Value _
                 Or txtPlacas.Text <> dgvTransportes.Item(2, dgvTransportes.CurrentCell.RowIndex).Value _
-                Or txtNocircula.Text <> dgvTransportes.Item(3, dgvTransportes.CurrentCell.RowIndex).Value Then
+                Or Val(txtNocircula.Text) <> dgvTransportes.Item(3, dgvTransportes.CurrentCell.RowIndex).Value Then
                     If MsgBox("Deseas salir del módulo sin guardar cambios", vbYesNo) = vbNo Then
                         e.Cancel = True
                     End If

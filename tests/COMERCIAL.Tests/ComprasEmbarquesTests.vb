@@ -395,7 +395,8 @@ Public Class ComprasEmbarquesTests
 
     ' La unidad 9801 (no circula el martes, 2) se rechaza el martes 5 y se acepta el miércoles 6; el
     ' doble clic en la primera partida ofrece borrarla.
-    ' "Liberar" de la hoja de embarque: el folio en pantalla queda con estatus 1 (ya no se cambia).
+    ' "Liberar" de la hoja de embarque pregunta: cerrar la pregunta sin "Sí" no libera; con "Sí" el
+    ' folio en pantalla queda con estatus 1 (ya no se cambia).
     <Fact>
     Public Sub LiberarHojaDeEmbarqueLaCierra()
         AbreEmpresaDemo()
@@ -415,7 +416,11 @@ Public Class ComprasEmbarquesTests
             End Using
             Assert.Equal("Rabón 9801", hoja.txtNomUni.Text)
             Assert.Contains("Realmente deseas Borrar la partida", avisos)
-            Using t As Timer = CierraAvisos(avisos)   ' "¿Deseas liberar el embarque?…"
+            Using t As Timer = CierraAvisos(avisos)   ' "¿Deseas liberar el embarque?…", cerrada
+                Llama(hoja, "tstLiberar_Click", hoja, EventArgs.Empty)
+            End Using
+            Assert.Equal(0, CInt(Sql("SELECT Estatus FROM doc_embarque WHERE Folio=@p0", 9801).Rows(0)(0)))
+            Using t As Timer = CierraAvisos(avisos), si As Timer = ContestaSi(avisos)
                 Llama(hoja, "tstLiberar_Click", hoja, EventArgs.Empty)
             End Using
             Assert.Equal(1, CInt(Sql("SELECT Estatus FROM doc_embarque WHERE Folio=@p0", 9801).Rows(0)(0)))

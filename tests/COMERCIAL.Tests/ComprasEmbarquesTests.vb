@@ -96,6 +96,34 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
+    ' Una unidad guardada, escogida con la celda actual en su estado: el nombre con apóstrofo y las
+    ' placas de las cajas se guardan.
+    <Fact>
+    Public Sub UnidadDeEmbarqueSeModificaDesdeLaCeldaDelEstado()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9137)
+        Dim estado As Boolean = Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=30").Rows.Count = 0
+        If estado Then Sql("INSERT INTO tblconceptostk VALUES (1, 'D', 'Disponible', 'Embarques', 30, 0)")
+        Sql("INSERT INTO cat_unidades (Unidad,Nombre,Placas,Nocircula,Estado) VALUES (@p0,'Torton','XYZ-9',2,1)", 9137)
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmEmb03
+                frm.Show()
+                Dim rejilla As DataGridView = CType(Campo(frm, "dgvTransportes"), DataGridView)
+                rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("unidad").Value.ToString.Trim = "9137").Cells("estado")
+                CType(Campo(frm, "txtTrans"), TextBox).Text = "Camión D'Ana"
+                CType(Campo(frm, "txtPlacas"), TextBox).Text = "DA-9137"
+                Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.Empty(avisos)
+            Dim dt As DataTable = Sql("SELECT Nombre, Placas FROM cat_unidades WHERE Unidad=@p0", 9137)
+            Assert.Equal({"Camión D'Ana", "DA-9137"}, {dt.Rows(0)("Nombre").ToString.Trim, dt.Rows(0)("Placas").ToString.Trim})
+        Finally
+            Sql("DELETE FROM cat_unidades WHERE Unidad=@p0", 9137)
+            If estado Then Sql("DELETE FROM tblconceptostk WHERE ctipodoc=30")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub VerEmbarquesCargaElEmbarqueEscogidoEnLaHoja()
         AbreEmpresaDemo()

@@ -606,13 +606,14 @@ Public Class DestajoTests
 
     ' Configuración de etiqueta desde el menú: el cupón productivo (Id 1) carga su diseño con el pie
     ' en la etiqueta, dos datos arrastrados de la lista caen en el encabezado y en el pie, y Guardar
-    ' los deja en Col1 y Col8 con el ancho.
+    ' los deja en Col1 y Col8 con el ancho, que otro tipo de cupón no toma.
     <Fact>
     Public Sub EtiquetaDelCuponProductivoSeGuarda()
         AbreEmpresaDemo()
         Dim previas As DataTable = Sql("SELECT Id, Col1, Col8, Ancho, Alto FROM tblEtiqueta")
         If previas.Select("Id = 1").Length = 0 Then Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (1, 'Cupón productivo 9840', 110, 51)")
         Sql("UPDATE tblEtiqueta SET Col1 = NULL, Col8 = NULL WHERE Id = 1")   ' las dos celdas, vacías
+        Sql("INSERT INTO tblEtiqueta (Id, Descrip, Ancho, Alto) VALUES (9849, 'Cupón 9849', 77, 33)")
         Dim avisos As New List(Of String)
         Try
             EnLaOpcion(Of FrmEti01)("M70005", avisos,
@@ -640,7 +641,9 @@ Public Class DestajoTests
             Assert.Equal("Orden de producción", dt.Rows(0)("Col1").ToString)
             Assert.Equal("Piezas", dt.Rows(0)("Col8").ToString)
             Assert.Equal(120, CInt(dt.Rows(0)("Ancho")))
+            Assert.Equal(77, CInt(Sql("SELECT Ancho FROM tblEtiqueta WHERE Id = 9849").Rows(0)(0)))
         Finally
+            Sql("DELETE FROM tblEtiqueta WHERE Id = 9849")
             If previas.Select("Id = 1").Length = 0 Then Sql("DELETE FROM tblEtiqueta WHERE Id = 1")
             For Each r As DataRow In previas.Rows
                 Sql("UPDATE tblEtiqueta SET Col1=@p1, Col8=@p2, Ancho=@p3, Alto=@p4 WHERE Id=@p0", r("Id"), r("Col1"), r("Col8"), r("Ancho"), r("Alto"))

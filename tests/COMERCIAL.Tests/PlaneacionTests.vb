@@ -697,7 +697,8 @@ Public Class PlaneacionTests
         BorraOrden(9600)
     End Sub
 
-    ' Trabajo: consulta de lotes de producción (FrmGen03): código PT001 y Tab; luego un lote específico.
+    ' Trabajo: consulta de lotes de producción (FrmGen03): código PT001 y Tab; luego un lote específico;
+    ' luego PT001 escogido con F3.
     ' Un lote lleva el folio con el identificador de la empresa (9660Q01->OP, como Movimientos en automático).
     <Fact>
     Public Sub ConsultaDeLotesMuestraLasExistenciasPorLote()
@@ -721,6 +722,13 @@ Public Class PlaneacionTests
             Llama(frm, "txtCodigoP_LostFocus", frm, EventArgs.Empty)
             Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count = 1)
             Assert.Equal("8.000", CType(Campo(frm, "txtELote"), TextBox).Text)
+            ' F3 en la clave, sin lote, y PT001 escogido en la búsqueda: la consulta vuelve a correr.
+            CType(Campo(frm, "txtLote"), TextBox).Text = ""
+            Using EligeEnBusqueda("PT001", avisos)
+                Llama(frm, "txtCodigoP_KeyDown", frm, New KeyEventArgs(Keys.F3))
+            End Using
+            Espera(Function() Not bw.IsBusy AndAlso grid.Rows.Count = 3)
+            Assert.Equal("20.300", CType(Campo(frm, "txtELote"), TextBox).Text)
             Assert.Empty(avisos)
         End Using
         BorraLotes()

@@ -168,6 +168,39 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' Estado de pedidos, etapa Ventas: la partida pendiente del pedido 9184, aún sin seguimiento, sale
+    ' "SIN LIBERAR" aunque la orden de producción 9184 tenga seguimiento de su partida 1.
+    <Fact>
+    Public Sub EstadoDePedidosEnVentasMuestraLaPartidaSinSeguimiento()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", 9184)
+                        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9184)
+                        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9184)
+                    End Sub
+        borra()
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CIDAGENTE, CUNIDADESPENDIENTES, CCANCELADO) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV', 1, 2.5, 0)", 9184, Today)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO) VALUES (@p0, @p0, 1, 1, 1, 2.5, 2.5, 90.5)", 9184)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida) VALUES (@p0, 20, 'Planeacion', 'OP', '', 1)", 9184)
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmGen05
+                frm.Show()
+                Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                Pausa(1)
+                GetType(FrmGen05).GetField("idDocPed", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, 2)
+                CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
+                CType(Campo(frm, "rdoFVentas"), RadioButton).Checked = True
+                Llama(frm, "BuscarXArea")
+                Dim filas = CType(Campo(frm, "bsDatosFiltrados"), BindingSource).Cast(Of DataRowView).Where(Function(r) CInt(r("CFOLIO")) = 9184).ToList()
+                Assert.Equal(1, filas.Count)
+                Assert.Equal("SIN LIBERAR", filas(0)("clave").ToString)
+            End Using
+        Finally
+            borra()
+        End Try
+    End Sub
+
     ' Calendario de producción: el pedido 9420 (Enter) ofrece cada producto planeado una vez aunque tenga dos
     ' secciones; al elegir PT001 de la orden A01 (identificador de una letra) la rejilla muestra sus dos
     ' secciones, y al pasar a MP002 de la A02 la suya, sin aviso, y la forma queda utilizable.

@@ -1015,6 +1015,39 @@ Public Class IngenieriaTests
         Assert.Equal({"MAQ-9621", "MAQ-9623"}, quedan.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToArray)
     End Sub
 
+    ' MAQ-9624 tiene un plan de ayer a mañana y MAQ-9625 uno que acaba hoy: la baja y la eliminación
+    ' de MAQ-9624 se niegan; MAQ-9626, sin plan, se elimina.
+    <Fact>
+    Public Sub CentroConPlanEnCursoNoSeDaDeBajaNiSeElimina()
+        AbreEmpresaDemo()
+        Dim claves As String() = {"MAQ-9624", "MAQ-9625", "MAQ-9626"}
+        Sql("DELETE FROM planea_produccion WHERE maquina IN ('MAQ-9624', 'MAQ-9625')")
+        For Each clave As String In claves
+            Sql("DELETE FROM maquinas WHERE clave = @p0", clave)
+            Sql("INSERT INTO maquinas (clave, nombre, consumo_kw, precio_kw, linea, estado) VALUES (@p0, 'PRENSA PLAN', 0, 0, 0, 0)", clave)
+        Next
+        Sql("INSERT INTO planea_produccion (padre, codigo, seccion, orden, maquina, finicial, ffinal) VALUES ('0', 'O9624', 1, 9624, 'MAQ-9624', @p0, @p1)", Date.Today.AddDays(-1).ToString("yyyy/MM/dd"), Date.Today.AddDays(1).ToString("yyyy/MM/dd"))
+        Sql("INSERT INTO planea_produccion (padre, codigo, seccion, orden, maquina, finicial, ffinal) VALUES ('0', 'O9625', 1, 9625, 'MAQ-9625', @p0, @p0)", Date.Today.ToString("yyyy/MM/dd"))
+        Dim frm As New FrmIng02
+        Dim avisos As New List(Of String)
+        Dim rejilla As DataGridView = CType(Campo(frm, "DgvMaquinas"), DataGridView)
+        Using ContestaSi(avisos)
+            frm.Show()
+            For Each clave As String In {"MAQ-9624", "MAQ-9626"}
+                rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = clave).Cells(0)
+                If clave = "MAQ-9624" Then Llama(frm, "ToolStripButton7_Click", frm, EventArgs.Empty)
+                Llama(frm, "tstElimina_Click", frm, EventArgs.Empty)
+            Next
+        End Using
+        frm.Hide()
+        Dim quedan As DataTable = Sql("SELECT clave, estado FROM maquinas WHERE clave IN ('MAQ-9624', 'MAQ-9625', 'MAQ-9626') ORDER BY clave")
+        Sql("DELETE FROM planea_produccion WHERE maquina IN ('MAQ-9624', 'MAQ-9625')")
+        Sql("DELETE FROM maquinas WHERE clave IN ('MAQ-9624', 'MAQ-9625', 'MAQ-9626')")
+        Assert.Equal({"MAQ-9624=0", "MAQ-9625=0"}, quedan.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim & "=" & CInt(r(1))).ToArray)
+        Assert.Contains("No se puede dar de baja este centro de trabajo, ya que tiene producción asignada", avisos)
+        Assert.Contains("No se puede eliminar el centro de trabajo, ya que tiene producción asignada", avisos)
+    End Sub
+
     <Fact>
     Public Sub GraficoDeLaEstructuraMuestraLaRaizConSuProcesoYSusComponentes()
         AbreEmpresaDemo()

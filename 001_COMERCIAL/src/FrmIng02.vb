@@ -49,7 +49,7 @@ Public Class FrmIng02
         Try
             If MsgBox("¿Deseas eliminar definitivamente el centro de trabajo seleccionado?", vbYesNo, Nothing) = 6 Then
                 Dim Clave As String, Band As String
-                Clave = Trim(DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value)
+                Clave = Trim(DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value).Replace("'", "''")
 
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & Clave & "' AND BETWEEN({^" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "},Finicial,Ffinal)")
@@ -59,7 +59,7 @@ Public Class FrmIng02
 
                 If Band = 1 Then
                     MsgBox("No se puede eliminar el centro de trabajo, ya que tiene producción asignada")
-                ElseIf ICLSdevuelveDts.DevuelveBand("Maquina", "Grupos", "WHERE Maquina='" & DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value & "'") = 1 Then
+                ElseIf ICLSdevuelveDts.DevuelveBand("Maquina", "Grupos", "WHERE Maquina='" & Replace(DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value, "'", "''") & "'") = 1 Then
                     MsgBox("No se puede eliminar este centro de trabajo, ya que tiene ciclos asignados")
                 Else
                     iclsManttoTablas.operacion("DELETE FROM maquinas WHERE clave = '" & Clave & "'")
@@ -87,15 +87,15 @@ Public Class FrmIng02
                     clave = DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value.ToString.Trim
 
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & clave & "' AND BETWEEN({^" & iclsLlenaControl.FechaServer.ToString("yyyy-MM-dd") & "},Finicial,Ffinal)")
+                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & clave.Replace("'", "''") & "' AND BETWEEN({^" & iclsLlenaControl.FechaServer.ToString("yyyy-MM-dd") & "},Finicial,Ffinal)")
                     Else
-                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & clave & "' AND (Finicial<='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "' and Ffinal>='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "')")
+                        Band = ICLSdevuelveDts.DevuelveBand("maquina", "planea_produccion", "WHERE maquina ='" & clave.Replace("'", "''") & "' AND (Finicial<='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "' and Ffinal>='" & iclsLlenaControl.FechaServer.ToString("yyyy/MM/dd") & "')")
                     End If
 
                     If Band = 1 Then
                         MsgBox("No se puede dar de baja este centro de trabajo, ya que tiene producción asignada")
                     Else
-                        iclsManttoTablas.operacion("UPDATE maquinas SET Estado =1 WHERE clave = '" & clave & "'")
+                        iclsManttoTablas.operacion("UPDATE maquinas SET Estado =1 WHERE clave = '" & clave.Replace("'", "''") & "'")
                         llenagrid()
                         DgvMaquinas.CurrentCell = DgvMaquinas.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = clave).Cells(0)
                     End If
@@ -191,7 +191,7 @@ Public Class FrmIng02
 
         clave = DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value.ToString.Trim
 
-        iclsManttoTablas.operacion("UPDATE maquinas SET Estado=0 WHERE clave = '" & clave & "'")
+        iclsManttoTablas.operacion("UPDATE maquinas SET Estado=0 WHERE clave = '" & clave.Replace("'", "''") & "'")
         llenagrid()
         DgvMaquinas.CurrentCell = DgvMaquinas.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = clave).Cells(0)
     End Sub

@@ -295,7 +295,7 @@ Public Class FrmIng05
             OdbConnection.GCampo3 = "M.proceso"
 
             OdbConnection.Gtabla = "moldes M INNER JOIN estruc_producto EP ON M.id_molde = EP.id_molde AND EP.idprodu01 = " & IDpro
-            OdbConnection.GCondicion = "WHERE M.estado = 1 OR M.estado = 3 AND"
+            OdbConnection.GCondicion = "WHERE (M.estado = 1 OR M.estado = 3) AND"
 
             ICLSConfiguraControl.BuscaF3(txtCMolde, 0, 0, Nothing)
             ' A process whose v_inef is 0 would give a rate of 0, so the mold is not taken. The
@@ -365,7 +365,7 @@ Public Class FrmIng05
         Try
             Dim sDato As String
 
-            sDato = ICLSDevuelveDts.DevuelveValor("M.n_cav", "moldes M INNER JOIN estruc_producto EP ON M.id_molde = EP.id_molde AND EP.idprodu01 = " & IDpro, "WHERE M.codigo_m = '" & Replace(txtCMolde.Text, "'", "''") & "' AND M.estado = 1 OR M.estado = 3", "S")
+            sDato = ICLSDevuelveDts.DevuelveValor("M.n_cav", "moldes M INNER JOIN estruc_producto EP ON M.id_molde = EP.id_molde AND EP.idprodu01 = " & IDpro, "WHERE M.codigo_m = '" & Replace(txtCMolde.Text, "'", "''") & "' AND (M.estado = 1 OR M.estado = 3)", "S")
             ' An empty or "NULL" result becomes 0. Any other non-numeric text fails the conversion
             ' to Decimal and ends up in the catch.
             If sDato = "NULL" Or sDato = "" Then

@@ -388,6 +388,36 @@ Public Class IngenieriaTests
         BorraSiembra()
     End Sub
 
+    ' El producto tiene una operación en estado 3; una clave tecleada que no es suya no se toma.
+    <Fact>
+    Public Sub CicloNoTomaUnaOperacionQueNoEsDelProducto()
+        AbreEmpresaDemo()
+        SiembraProducto(9603, "PT9603", "PRODUCTO CICLO TRES")
+        Sql("DELETE FROM moldes WHERE codigo_m = @p0", "OP9603")
+        Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, codigo_m, estado, proceso) VALUES ('OP9603', 'OPERACION ESTADO TRES', 1, 'OP9603', 3, 'P96')")
+        Dim molde As Integer = CInt(Sql("SELECT id_molde FROM moldes WHERE codigo_m = @p0", "OP9603").Rows(0)(0))
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, id_molde, nombre, comp_mt, unidad, cantidad, proceso) VALUES ('0', 'PT9603', 'PRODUCTO CICLO TRES', 9603, @p0, 'OPERACION ESTADO TRES', 1, '1', 1, 'P96')", molde)
+        Dim avisos As New List(Of String)
+        Dim operacion As String = Nothing, mensaje As String = Nothing
+        ' Al cerrar sin guardar, la forma pregunta si sale: se le contesta que sí.
+        Using Comun.ContestaSi(New List(Of String))
+        EnLaOpcion(Of FrmIng05)("M50008", avisos, Sub(frm)
+            Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+            frm.txtCProducto.Text = "PT9603"
+            Llama(frm, "txtCProducto_LostFocus", frm, EventArgs.Empty)
+            frm.txtCMolde.Text = "OP9699"
+            Llama(frm, "txtCMolde_LostFocus", frm, EventArgs.Empty)
+            operacion = frm.txtNomMolde.Text
+            mensaje = frm.lblMensajes.Text
+        End Sub)
+        End Using
+        Sql("DELETE FROM moldes WHERE id_molde = @p0", molde)
+        BorraSiembra()
+        Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+        Assert.Equal("", operacion)
+        Assert.Equal("Registro no encontrado", mensaje)
+    End Sub
+
     <Fact>
     Public Sub FactorDeConversionSeGuardaConSusUnidadesYSeElimina()
         AbreEmpresaDemo()

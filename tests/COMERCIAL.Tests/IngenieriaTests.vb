@@ -779,6 +779,46 @@ Public Class IngenieriaTests
         BorraSiembra()
     End Sub
 
+    ' La orden de 100 piezas ya tiene el rango 1-100 (nada pendiente): elegido en la rejilla, se
+    ' acorta a 1-90 y se guarda.
+    <Fact>
+    Public Sub MarbetesCambiaElRangoGuardadoSinPendientes()
+        AbreEmpresaDemo()
+        SiembraProducto(9647, "PT9647", "PRODUCTO MARBETE DOS")
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9647)
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir) VALUES ('0', 'O9647', 9647, 1, 9647, 'A', 'OP', '', 'PRODUCTO MARBETE DOS', 100, 0)")
+        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden = @p0", 9647).Rows(0)(0))
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9647)
+        Sql("INSERT INTO seguimiento (cfolio, estado, serie) VALUES (9647, 9647, '')")
+        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9647)
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9647, '9647', 'TERMINADA', 9647)")
+        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Sql("INSERT INTO tblmarbetes (fecha, id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, @p1, 9647, 1, 100, 100, '')", Date.Today, ident)
+        Dim avisos As New List(Of String)
+        Dim pendientes As New List(Of String)
+        EnLaOpcion(Of FrmIng21)("M50016", avisos, Sub(frm)
+            Using EligeEnBusqueda("9647A->OP", avisos)
+                Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
+            End Using
+            pendientes.Add(frm.txtPendientes.Text)
+            frm.DgvPedidos.CurrentCell = frm.DgvPedidos.Rows(0).Cells("cmarbetefin")
+            Llama(frm, "DgvPedidos_CellClick", frm.DgvPedidos, New DataGridViewCellEventArgs(frm.DgvPedidos.CurrentCell.ColumnIndex, 0))
+            frm.TxtMarbeteFin.Text = "90"
+            Llama(frm, "tsbGuardar_Click", frm, EventArgs.Empty)
+            pendientes.Add(frm.txtPendientes.Text)
+        End Sub)
+        Dim dt As DataTable = Sql("SELECT marb_ini, marb_fin, marb_total FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9647)
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9647)
+        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9647)
+        BorraSiembra()
+        Assert.Equal({"Guardado correctamente"}, avisos.ToArray)
+        Assert.Equal({"0", "10"}, pendientes.ToArray)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(90, CInt(dt.Rows(0)("marb_total")))
+    End Sub
+
     ' Orden 9670A->OP de PT9670 (proceso P97) con su materia MP9671 y dos movimientos del
     ' anfitrión marcados con el folio de la orden; el del terminado lleva lote en tblMovExt.
     Private Shared Sub SiembraOrden9670()

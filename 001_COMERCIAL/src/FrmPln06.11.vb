@@ -152,7 +152,7 @@ Partial Public Class FrmPln06
             Dim iPos As Integer
             Dim bResultado = buscarFormula(sCadena, iPos)
             If bResultado = 0 Then
-                lstFrmDocto.Add(idFormula & ":" & val & ":" & iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admproductos"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccodigop01='", "ccodigoproducto='") & Me.dgvValorFormula.Item(0, i).Value & "'", "S") & ":" & CStr(Me.DgvPedidos.CurrentRow.Index + 1) & ":" & CStr(dCantidadRes) & ":" & Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 1, i).Value)
+                lstFrmDocto.Add(sCadena)
             Else
                 lstFrmDocto(iPos) = sCadena
             End If

@@ -247,8 +247,7 @@ Partial Public Class ClsFuncionesTK
                                     Fila_Mov("RevisadoMM") = 0
                                     ORDENMOV.Rows.Add(Fila_Mov)
                                     IconII = 1
-                                    ' P = 3 skips the mold check. IconII is now 1, so the check
-                                    ' below moves on to the next row.
+                                    ' P = 3 skips the mold check.
                                     P = 3
                                 Else
                                     ' Answering No returns "0".
@@ -264,11 +263,6 @@ Partial Public Class ClsFuncionesTK
                             End If
                         End If
                     End If
-                    ' Once a machine conflict is accepted, the rest of this row is skipped.
-                    If IconII = 1 And P = 3 Then
-                        Continue For
-                    End If
-
                     ' The mold check runs only when no machine conflict was recorded.
                     If P = 5 Then
 

@@ -32,11 +32,7 @@ Partial Public Class FrmAlm05
             'validar si se deja libre o no la fecha
             'Validar: si se va dejar libre la fecha del movimiento
             Dim bFechLibr As Boolean = CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim)
-            If bFechLibr = True Then
-                dtpfechaMov.Enabled = CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim)
-            Else
-                dtpfechaMov.Enabled = CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=46 and ctipodoc=101", "S").Trim)
-            End If
+            dtpfechaMov.Enabled = bFechLibr
 
             If bChecaExis = 1 Then
                 tsbExisten.Enabled = CBool(iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "where ident=43 and ctipodoc=103", "S").Trim)

@@ -92,13 +92,7 @@ Partial Public Class FrmAlm05
                     dgvComponente.Rows.Clear()
 
                     For index = 0 To dtProd.Rows.Count - 1
-                        Dim bCantidadIgual As Boolean = (CDbl(dtProd.Rows(index).Item(4)) = CDbl(dtProd.Rows(index).Item(5)))
-                        Dim nCantidad As Double
-                        If bCantidadIgual = False Then
-                            nCantidad = CDbl(dtProd.Rows(index).Item(5))
-                        Else
-                            nCantidad = CDbl(dtProd.Rows(index).Item(4))
-                        End If
+                        Dim nCantidad As Double = CDbl(dtProd.Rows(index).Item(5))
                         Dim bMovimiento As Boolean = (CDbl(dtProd.Rows(index).Item(6)) = 0)
                         If bMovimiento Then
                             dgvComponente.Rows.Add(dtProd.Rows(index).Item(0).ToString.Trim, dtProd.Rows(index).Item(1).ToString.Trim, dtProd.Rows(index).Item(2).ToString.Trim, My.Resources.nada, dtProd.Rows(index).Item(3).ToString.Trim, "0",

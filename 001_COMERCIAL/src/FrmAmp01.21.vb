@@ -304,18 +304,13 @@ Partial Public Class FrmAmp01
                         Dim nfactconv As Decimal
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             nfactconv = iclsDevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join mgw10005 M05 on SM.idprodh=M05.CIDPRODU01 inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "where CCODIGOP01='" & Convert.ToString(Me.DgvComponente.Item(0, e.RowIndex).Value).Replace("'", "''") & "'", "I")
-                            If nfactconv > 0 Then
-                                Dim auxCantExistenciasMP As Decimal = FormatNumber(CantExistenciasMP / nfactconv, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
-                                CantExistenciasMP = auxCantExistenciasMP
-                            End If
                         Else
 
                             nfactconv = iclsDevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join admProductos M05 on SM.idprodh=M05.CIDPRODUCTO inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "where CCODIGOPRODUCTO='" & Me.DgvComponente.Item(20, e.RowIndex).Value & "'", "I")
-
-                            If nfactconv > 0 Then
-                                Dim auxCantExistenciasMP As Decimal = FormatNumber(CantExistenciasMP / nfactconv, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
-                                CantExistenciasMP = auxCantExistenciasMP
-                            End If
+                        End If
+                        If nfactconv > 0 Then
+                            Dim auxCantExistenciasMP As Decimal = FormatNumber(CantExistenciasMP / nfactconv, OdbConnection.iDecimalesUnidades, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                            CantExistenciasMP = auxCantExistenciasMP
                         End If
                     End If
                 Else

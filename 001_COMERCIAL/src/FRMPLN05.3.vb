@@ -28,7 +28,8 @@ Partial Public Class FRMPLN05
                         cidmovim01Agrupado = cidocum01(y)
                     End If
                 Next
-                If Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado) < 0 Then
+                Dim posicion As Integer = Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado)
+                If posicion < 0 Then
                     Continue For
                 End If
                 hijo.idProducto = idProductoAgregar
@@ -36,7 +37,7 @@ Partial Public Class FRMPLN05
 
                 ' cidmovim01 and codigoP are read as parallel arrays: the position of the matched
                 ' document in cidmovim01 selects the structure code in codigoP.
-                hijo.codigoEstructura = hijo.codigoP(Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado))
+                hijo.codigoEstructura = hijo.codigoP(posicion)
                 hijo.cidmovim01Agrupado = cidmovim01Agrupado
                 codigoHijos.Add(hijo.codigoEstructura)
             End If
@@ -64,11 +65,12 @@ Partial Public Class FRMPLN05
                         cidmovim01Agrupado = cidocum01(y)
                     End If
                 Next
-                If Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado) < 0 Then
+                Dim posicion As Integer = Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado)
+                If posicion < 0 Then
                     Continue For
                 End If
                 suma += 1
-                hijo.codigoEstructura = hijo.codigoP(Array.IndexOf(hijo.cidmovim01, cidmovim01Agrupado))
+                hijo.codigoEstructura = hijo.codigoP(posicion)
                 codigoHijos.Add(hijo.codigoEstructura)
             End If
         Next

@@ -87,9 +87,6 @@ Partial Public Class FrmApt01
     Private Sub recursiveHijo(ByRef codigoP As String, ByRef padreHijo As String, ByRef nodoP As TreeGridNode, sTipo As String)
         LimpiarMEM()
         Dim nodo As TreeGridNode
-        nodo = New TreeGridNode
-        Dim fuente As New Font(TreeGridView1.DefaultCellStyle.Font, FontStyle.Bold)
-        fuente.Dispose()
         Dim dtProd As DataTable
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dtProd = iclsDevuelveDts.DevuelveDTS("EP.padre,EP.codigo,EP.producto,EP.idprodu01,Ccodigop01,M05.Cnombrep01,EP.Comp_mt,EP.Cantidad,EP.Id_Molde,EP.Rh,comp_mt,EP.Proceso,EP.n_optimo,EP.nombre,totalprod,salida_act,totalprod-salida_act saldo,ent_prod,totalprod-ent_prod entregado,producir", "ESTRUC_PRODUCTO as EP INNER JOIN mgw10005 M05 ON EP.idprodu01=M05.cidprodu01 INNER JOIN planea_produccion PP ON EP.codigo=PP.codigo", "WHERE EP.padre='" & Replace(codigoP, "'", "''") & "' AND IIF(SERIEDOC='' or SERIEDOC IS NULL,LTRIM(rtrim( str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc)),rtrim(ltrim(str(orden)))+ RTRIM(LTRIM(folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))='" & Replace(CmbOrdPro.Text.Trim, "'", "''") & "'").Tables(0)

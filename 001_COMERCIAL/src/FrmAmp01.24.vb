@@ -3,7 +3,6 @@ Partial Public Class FrmAmp01
 
     Private Sub recursiveHijo(ByRef codigoP As String, ByRef padreHijo As String, ByRef nodoP As AdvancedDataGridView.TreeGridNode, ByVal sTipo As String, ByVal subgrupo As Integer)
         Dim nodoHijos As New AdvancedDataGridView.TreeGridNode
-        Dim fuente As New Font(TreeGridView1.DefaultCellStyle.Font, FontStyle.Bold)
         Dim dtLeePadre As DataTable, sSql As String = ""
 
         ' A subgrupo of 0 means no group filter is applied.
@@ -84,7 +83,6 @@ Partial Public Class FrmAmp01
             End If
 
         Next
-        fuente.Dispose()
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles tsbAutoriza.Click

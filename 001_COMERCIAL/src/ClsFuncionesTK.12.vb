@@ -60,9 +60,7 @@ Partial Public Class ClsFuncionesTK
                     ' at the end.
                     If sCosTipo = "" Then
                         ''Buscamos almacen 
-                        Dim sAlmCfg As String = ICLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=48 AND ctipodoc=102", "S")
-                        If sAlmCfg = "NULL" Then sAlmCfg = "0"
-                        iAlmCos = sAlmCfg
+                        iAlmCos = ICLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "WHERE ident=48 AND ctipodoc=102", "I")
                         If iAlmCos = 0 Then 'Sino encuentra el almacén
                             MsgBox("Debes de configurar el almacén para obtener el costo promedio por almacén")
                             Return 0

@@ -455,16 +455,12 @@ Dim IDate As Date
     ''' </summary>
     Public Function obtieneCampos(ByVal campo As String, ByVal Tabla As String, ByVal condicion As String) As String
         Dim tblTmp As DataTable
-        Dim contr As Integer = 0
         Dim datos As String = ""
         tblTmp = clsMiDataSet.DevuelveDTS(campo, Tabla, condicion, 0).Tables(0)
-        contr = tblTmp.Rows.Count
 
-        If contr < 1 = False Then
-            For Each tbl As DataRow In tblTmp.Rows
-                datos = datos & tbl(campo) & ","
-            Next
-        End If
+        For Each tbl As DataRow In tblTmp.Rows
+            datos = datos & tbl(campo) & ","
+        Next
         Return datos
     End Function
     ''' <summary>

@@ -403,10 +403,8 @@ Partial Public Class ClsFuncionesSDK
                 SDK_ADMW.fError(errorsdk, msg, 255)
                 ' Any nonzero code is acted on after the save. For code 1044 the stock warning is
                 ' shown first; then falla2 cancels the line and deletes the document.
-                If errorsdk = 1044 Then
-                    MsgBox("El producto no tiene existencias suficeintes", MsgBoxStyle.Critical)
-                    falla2(errorsdk, "", partida)
-                ElseIf errorsdk <> 0 Then
+                If errorsdk <> 0 Then
+                    If errorsdk = 1044 Then MsgBox("El producto no tiene existencias suficeintes", MsgBoxStyle.Critical)
                     falla2(errorsdk, "", partida)
                 End If
             End If

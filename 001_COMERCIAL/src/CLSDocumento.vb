@@ -365,17 +365,6 @@ Public Class CLSDocumento
         Dim mensaje As Integer = lError
         getMessage = ""
 
-        If mensaje > 0 And (mensaje < 7 Or mensaje > 10) Then
-            Dim Str1 As New Compatibility.VB6.FixedLengthString(256)
-
-            Str1.Value = New String(Chr(0), 81)
-            SDK_ADMW.fError(mensaje, Str1.Value, 256)
-
-            getMessage = Str1.Value.Trim
-
-            Exit Function
-        End If
-
         Select Case mensaje
 
             Case 10
@@ -389,6 +378,14 @@ Public Class CLSDocumento
 
             Case 7
                 getMessage = "No existe el concepto"
+
+            Case Is > 0
+                Dim Str1 As New Compatibility.VB6.FixedLengthString(256)
+
+                Str1.Value = New String(Chr(0), 81)
+                SDK_ADMW.fError(mensaje, Str1.Value, 256)
+
+                getMessage = Str1.Value.Trim
 
         End Select
 

@@ -166,21 +166,8 @@ Partial Public Class FrmAmp01
         Dim ipsocaja As Integer
         Dim sOrdProd As String = Nothing
         If sSerie = "LP" Then
-            ' There is one pass per entry that lstCapas held at the start, and each pass removes
-            ' at most the first match, so every matching entry is removed.
-            For i As Integer = 0 To lstCapas.Count - 1
-                Dim bandera As Boolean = False
-                For j As Integer = 0 To lstCapas.Count - 1
-                    If (lstCapas.Item(j).sCodigoP = scodigoP.Trim And UCase(lstCapas.Item(j).sOrdProd) = UCase(sOrdProd1)) Then
-                        ipsocaja = j
-                        bandera = True
-                        Exit For
-                    End If
-                Next
-                If bandera Then
-                    lstCapas.RemoveAt(ipsocaja)
-                End If
-            Next
+            ' Every matching entry is removed; the rest keep their order.
+            lstCapas.RemoveAll(Function(c) (c.sCodigoP = scodigoP.Trim And UCase(c.sOrdProd) = UCase(sOrdProd1)))
         Else
             ' For series, each row flagged "1" in column 6 removes one match. With no Exit For,
             ' that is the last matching entry in the list.

@@ -198,7 +198,6 @@ Partial Public Class FrmAmp01
     ''' </summary>
     Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelecTodo.Click
         Try
-            Dim iControl1 As Integer = 0
             Dim iCantidadSeleccionar As Integer = 0
             Dim iCantidad As Integer
 
@@ -216,10 +215,9 @@ Partial Public Class FrmAmp01
             For I As Integer = 0 To iCantidadSeleccionar - 1
                 Me.dgvSeries("cAsigno", I).Value = My.Resources.si
                 Me.dgvSeries("iAsignada", I).Value = "1"
-                iControl1 = iControl1 + 1
             Next
-            ' The count shown is the number of rows marked.
-            txtCantidadSerie.Text = iControl1
+            ' The count shown is the number of rows marked (none when N is negative).
+            txtCantidadSerie.Text = Math.Max(iCantidadSeleccionar, 0)
         Catch ex As System.Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try

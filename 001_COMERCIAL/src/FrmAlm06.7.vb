@@ -156,17 +156,12 @@ Partial Public Class FrmAlm06
                                 End If
                             End If
                         Next
-
+                        nuevo()
+                    ElseIf (docabono = 1 Or docabono = 8) AndAlso MsgBox("Deseas realizar nuevamente la operación de guardar....", 5) = MsgBoxResult.Retry Then
+                        tsbGuardar.Enabled = 1
                     Else
-                        If docabono = 1 Or docabono = 8 Then
-                            If MsgBox("Deseas realizar nuevamente la operación de guardar....", 5) = MsgBoxResult.Retry Then
-                                tsbGuardar.Enabled = 1
-                            Else
-                                nuevo()
-                            End If
-                        End If
+                        nuevo()
                     End If
-                    If docabono <> 1 And docabono <> 8 Then nuevo()
                 Else
                     ICLSLlenacontrol.Mensaje(LblInfo, PicMsg, "No existen movimientos para distribuir", 0)
                     LblInfo.Focus()

@@ -60,6 +60,7 @@ Public Class FrmCos15
             If DgvGastos.Rows.Count > 0 Then
                 For ndx As Integer = 0 To DgvGastos.Rows.Count - 1
                     If DgvGastos.Item(2, ndx).Value = "0" Then
+                        Dim sIdProceso As String = iCLSdevuelveDts.DevuelveValor("id_pross", "procesos", "where clave='" & Replace(Convert.ToString(DgvGastos.Item(0, ndx).Value), "'", "''") & "'", "S")
 
                         If sTipoCentro = "PROD" Then
 
@@ -67,17 +68,17 @@ Public Class FrmCos15
                             iClsManttoTablas.operacion("insert into tblConcepGastosPrinovio (codconcep,nomconcep,tipogasto,estado,idproceso,tipo)values('" +
                                                        Replace(txtCodigoP.Text, "'", "''") + "','" +
                                                        Replace(txtNombreP.Text, "'", "''") + "',0,0," +
-                                                       iCLSdevuelveDts.DevuelveValor("id_pross", "procesos", "where clave='" & Replace(Convert.ToString(DgvGastos.Item(0, ndx).Value), "'", "''") & "'", "S") + ",1)")
+                                                       sIdProceso + ",1)")
 
                         Else
                             iClsManttoTablas.operacion("insert into tblConcepGastosPrinovio (codconcep,nomconcep,tipogasto,estado,idproceso,tipo)values('" +
                                                        Replace(txtCodigoP.Text, "'", "''") + "','" +
                                                        Replace(txtNombreP.Text, "'", "''") + "',0,0," +
-                                                       iCLSdevuelveDts.DevuelveValor("id_pross", "procesos", "where clave='" & Replace(Convert.ToString(DgvGastos.Item(0, ndx).Value), "'", "''") & "'", "S") + ",2)")
+                                                       sIdProceso + ",2)")
 
 
                         End If
-                        DgvGastos.Item(2, ndx).Value = iCLSdevuelveDts.DevuelveValor("id_pross", "procesos", "where clave='" & Replace(Convert.ToString(DgvGastos.Item(0, ndx).Value), "'", "''") & "'", "S")
+                        DgvGastos.Item(2, ndx).Value = sIdProceso
 
                     End If
                 Next

@@ -125,7 +125,7 @@ Partial Public Class FrmGen08
                     folio = CInt(IIf(TxtFolCupones.Text.Trim = "", 0, TxtFolCupones.Text.Trim)) > CInt(IIf(TxtUltFolCupones.Text.Trim = "", 0, TxtUltFolCupones.Text.Trim))
                     If folio = True Then
                         ' This updates every row with validar true under ctipodoc 662.
-                        ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor= " & TxtFolCupones.Text.Trim & " WHERE validar = " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", ".T.", "1") & " and ctipodoc = 662")
+                        ICLSManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor= " & TxtFolCupones.Text.Trim & " WHERE validar = " & Funciones_Globales.ValorFoxPro(True) & " and ctipodoc = 662")
                     End If
                 End If
             End If

@@ -20,8 +20,7 @@ Partial Public Class FrmGen08
             For Each row As DataRow In dtCatIMoldes.Rows
                 If row.RowState = DataRowState.Added Then
                     Dim nuevo_i As Int16 = 0
-                    Dim sMax As String = ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE ctipodoc = 91", "S").Trim()
-                    If sMax <> "NULL" AndAlso sMax <> "" Then nuevo_i = CShort(sMax)
+                    nuevo_i = CShort(Val(ICLSDevuelveDts.DevuelveValor("MAX(ident)", "tblconceptostk", "WHERE ctipodoc = 91", "S")))
                     ICLSManttoTablas.operacion("INSERT INTO tblconceptostk VALUES(" & (nuevo_i + 1) & ", '" & SqlTexto(row("clave")) & "', ' ', 'Ingenieria', 91, 0)")
                 End If
                 If row.RowState = DataRowState.Modified Then

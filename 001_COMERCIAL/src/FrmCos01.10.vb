@@ -105,7 +105,6 @@ Partial Public Class FrmCos01
             dts = ICLSdevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M5.CIDPRODUCTO,Cantidad,Salida_act,CNOMBREUNIDAD,padre,codigo,seccion,Ident,Seccion", "planea_produccion INNER JOIN admProductos M5 ON planea_produccion.idprodu01 = M5.CIDPRODUCTO INNER JOIN admUnidadesMedidaPeso M26 ON planea_produccion.unidad=M26.Cidunidad", "WHERE RTRIM(LTRIM(str(orden)))+RTRIM(LTRIM(folio))='" & sOrdProdG.Replace("'", "''") & "' AND Padre='" & padre.Replace("'", "''") & "'", 0).Tables(0)
         End If
         Dim codigoP As String = Nothing
-        If fontNegritaHijo Is Nothing Then fontNegritaHijo = New System.Drawing.Font(dtvPlanea.DefaultCellStyle.Font, FontStyle.Bold)
         Dim font = fontNegritaHijo
         For i As Integer = 0 To dts.Rows.Count - 1 Step 1
             Dim padre2 As String = dts.Rows(i).Item(0).ToString.Trim

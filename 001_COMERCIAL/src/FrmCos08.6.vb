@@ -65,10 +65,12 @@ Partial Public Class FrmCos08
                 Dim InventroIdMovimiento As String = dgvProrrateo.Item(iCLSGrid.iEdit.Movimiento, i).Value
                 Dim NuevoCostoUnitario As String = CDbl(dgvProrrateo.Item(iCLSGrid.iEdit.CostoNuevo, i).Value / CDbl(dgvProrrateo.Item(iCLSGrid.iEdit.CantidadNuevo, i).Value)) + CDbl(dgvProrrateo.Item(iCLSGrid.iEdit.CostoActual, i).Value)
                 'UPDATE CIMPRESO
-                Dim sImpreso As String = iCLSdevuelveDts.DevuelveValor("cimpreso", IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10008", "admDocumentos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "WHERE ciddocum01=", "WHERE CIDDOCUMENTO=") & dgvProrrateo.Item(iCLSGrid.iEdit.IdDocto, i).Value, "I")
+                Dim sImpreso As String
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                    sImpreso = iCLSdevuelveDts.DevuelveValor("cimpreso", "mgw10008", "WHERE ciddocum01=" & dgvProrrateo.Item(iCLSGrid.iEdit.IdDocto, i).Value, "I")
                     iClsManttoTablas.operacion("UPDATE mgw10008 SET cimpreso=0 WHERE ciddocum01=" & dgvProrrateo.Item(iCLSGrid.iEdit.IdDocto, i).Value)
                 Else
+                    sImpreso = iCLSdevuelveDts.DevuelveValor("cimpreso", "admDocumentos", "WHERE CIDDOCUMENTO=" & dgvProrrateo.Item(iCLSGrid.iEdit.IdDocto, i).Value, "I")
                     iClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPRESO=0 WHERE CIDDOCUMENTO=" & dgvProrrateo.Item(iCLSGrid.iEdit.IdDocto, i).Value)
                 End If
                 Dim resp As Integer = SDK_ADMW.fModificaCostoEntrada(InventroIdMovimiento, NuevoCostoUnitario)

@@ -74,9 +74,7 @@ Partial Public Class FrmCmp02
 
             Dim lOrdenada As List(Of ClsCompMRP) = OdbConnection.lDatosComp.OrderBy(Function(ClsCompMRP) ClsCompMRP.sCodPro_CompMRP).ToList()
             OdbConnection.lDatosComp.Clear()
-            For Each DatosOrd As ClsCompMRP In lOrdenada
-                OdbConnection.lDatosComp.Add(DatosOrd)
-            Next
+            OdbConnection.lDatosComp.AddRange(lOrdenada)
 
             ' The built lines remain in OdbConnection.lDatosComp after the form closes.
             Close()

@@ -387,7 +387,7 @@ Public Class FrmGen11
         ' matches return 3.
         Dim rad As Integer = 1
         For Each archivo In dirInfof.GetFiles
-            If archivo.Name.Contains("-") AndAlso archivo.Name.LastIndexOf("-") >= 7 Then
+            If archivo.Name.LastIndexOf("-") >= 7 Then
                 ' Substring uses 7 as the start and reads up to the last "-". Names whose last
                 ' "-" comes before position 7 are skipped.
                 Dim Resul As String = archivo.Name.Substring(7, archivo.Name.LastIndexOf("-") - 7)
@@ -407,7 +407,7 @@ Public Class FrmGen11
         Try
             Dim pr As String = FrmPrincipal.PRutaEmpresa + "\Documentos\EstrucProducto\" + ListView1.SelectedItems(0).Text
             If sTipoSistema = "LORLEREL I COMERCIAL" Then
-                pr = Application.StartupPath() + "\" + FrmPrincipal.PRutaEmpresa + "\Documentos\EstrucProducto\" + ListView1.SelectedItems(0).Text
+                pr = Application.StartupPath() + "\" + pr
             End If
             System.Diagnostics.Process.Start(pr)
         Catch ex As Exception

@@ -17,11 +17,12 @@ Partial Public Class FrmGen09
     Private Sub BuscarXBitacora()
         Try
 
+            ' A row matches when its start or its end falls inside the range, or when it
+            ' starts before the range and ends after it.
+            Dim sRango As String = "((fecha_ini >= '" + dtpFechaIniProd.Text + "' AND fecha_ini <= '" + dtpFechaFinProd.Text + "') OR (fecha_fin >= '" + dtpFechaIniProd.Text + "' " +
+                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "') OR (fecha_ini <= '" + dtpFechaIniProd.Text + "' AND fecha_fin >= '" + dtpFechaFinProd.Text + "'))"
             If rdoProdMaq.Checked = True Then
-                ' A row matches when its start or its end falls inside the range, or when it
-                ' starts before the range and ends after it.
-                filtro = "((fecha_ini >= '" + dtpFechaIniProd.Text + "' AND fecha_ini <= '" + dtpFechaFinProd.Text + "') OR (fecha_fin >= '" + dtpFechaIniProd.Text + "' " +
-                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "') OR (fecha_ini <= '" + dtpFechaIniProd.Text + "' AND fecha_fin >= '" + dtpFechaFinProd.Text + "')) AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
+                filtro = sRango + " AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
                 ' A False Checked compares equal to 0, so the process condition is added only when
                 ' "all processes" is unticked.
                 If chkTodosProcesos.Checked = 0 Then
@@ -31,8 +32,7 @@ Partial Public Class FrmGen09
 
 
             If rdoProdMol.Checked = True Then
-                filtro = "((fecha_ini >= '" + dtpFechaIniProd.Text + "' AND fecha_ini <= '" + dtpFechaFinProd.Text + "') OR (fecha_fin >= '" + dtpFechaIniProd.Text + "' " +
-                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "') OR (fecha_ini <= '" + dtpFechaIniProd.Text + "' AND fecha_fin >= '" + dtpFechaFinProd.Text + "')) AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
+                filtro = sRango + " AND maquina <> '' AND molde <> '' AND (seccion = 1 OR seccion = 2) AND statord = 0 AND cancel_vir <> True"
                 If chkTodosProcesos.Checked = 0 Then
                     filtro &= " AND proceso = '" & Trim(cmbProcesos.SelectedValue) & "'"
                 End If
@@ -51,8 +51,7 @@ Partial Public Class FrmGen09
             If rdoProdMP.Checked = True Then
                 ' Raw-material mode never applies the process filter or the maquina/molde checks,
                 ' and keeps only rows whose Turno_Manto is null.
-                filtro = "((fecha_ini >= '" + dtpFechaIniProd.Text + "' AND fecha_ini <= '" + dtpFechaFinProd.Text + "') OR (fecha_fin >= '" + dtpFechaIniProd.Text + "' " +
-                "AND fecha_fin <= '" + dtpFechaFinProd.Text + "') OR (fecha_ini <= '" + dtpFechaIniProd.Text + "' AND fecha_fin >= '" + dtpFechaFinProd.Text + "')) AND cancel_vir <> True AND (seccion = 1 OR seccion = 2)AND Turno_Manto Is Null "
+                filtro = sRango + " AND cancel_vir <> True AND (seccion = 1 OR seccion = 2)AND Turno_Manto Is Null "
             End If
 
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", Enumeraciones.CLASIFICACION_MSJ.NORMAL)

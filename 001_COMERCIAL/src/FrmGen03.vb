@@ -117,12 +117,12 @@ Public Class FrmGen03
         ICLSLlenaControl.BloqueaControl(Me, True)
         ' RunWorkerAsync throws if the worker is still busy. The form is blocked first so another
         ' query cannot start before RunWorkerCompleted unblocks it.
-        BackgroundWorker1.RunWorkerAsync()
+        BackgroundWorker1.RunWorkerAsync(New Object() {txtIdProd.Text, txtLote.Text, chkLote0.Checked})
     End Sub
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ' cargarDatos runs on the worker thread and reads txtIdProd, txtLote and chkLote0
-        ' through Invoke on the UI thread.
-        cargarDatos()
+        ' cargarDatos runs on the worker thread and gets txtIdProd, txtLote and chkLote0 as
+        ' the worker's argument, read on the UI thread before the run starts.
+        cargarDatos(CType(e.Argument, Object()))
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         ' This runs on the UI thread. If cargarDatos returned early or caught an error, the table
@@ -147,17 +147,12 @@ Public Class FrmGen03
     ''' Written by the worker in cargarDatos and read in RunWorkerCompleted.
     ''' </summary>
     Dim iTotalLote As Double
-    Friend Sub cargarDatos()
+    Friend Sub cargarDatos(ByVal args As Object())
         Dim registros As Integer
         Try
-            Dim sIdProd As String = ""
-            Dim sLoteTxt As String = ""
-            Dim bLote0 As Boolean
-            Me.Invoke(New MethodInvoker(Sub()
-                                            sIdProd = txtIdProd.Text
-                                            sLoteTxt = txtLote.Text
-                                            bLote0 = chkLote0.Checked
-                                        End Sub))
+            Dim sIdProd As String = CStr(args(0))
+            Dim sLoteTxt As String = CStr(args(1))
+            Dim bLote0 As Boolean = CBool(args(2))
             If Trim(sIdProd) = "" Then
                 Me.Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, "Seleccione un producto válido", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Error)))
                 Exit Sub

@@ -61,24 +61,24 @@ Public Class FrmIng23
                 '...................................................................................
                 '................................GUARDAR...........................................
                 '...................................................................................
-                Dim bNuevoNombre As Boolean = (sOperacion = "Nuevo" OrElse iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & Comillas(TxtCodigo.Text) & "'", "S") = "NULL")
+                Dim bNuevoNombre As Boolean = (sOperacion = "Nuevo" OrElse iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", "S") = "NULL")
                 If bNuevoNombre Then
-                    iClsManttoTablas.operacion("INSERT INTO tblnombreformula(nombre)values('" & Comillas(TxtCodigo.Text) & "')")
+                    iClsManttoTablas.operacion("INSERT INTO tblnombreformula(nombre)values('" & ValidarSQL(TxtCodigo.Text) & "')")
                 End If
 
                 'Buscamos el id del nombre de la formula
                 idNombreFormula = iCLSdevuelveDts.DevuelveValor("idnomform", _
                                                            "tblnombreformula", _
-                                                           "where nombre='" & Comillas(TxtCodigo.Text) & "'", _
+                                                           "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", _
                                                            "I")
 
                 'Guardamos los valores de las variables
                 For i As Integer = 0 To dgvValores.RowCount - 1
                     If dgvValores.Item(0, i).Value <> "" Then
                         If bNuevoNombre OrElse dgvValores.Item(2, i).Value = "0" Then
-                            iClsManttoTablas.operacion("INSERT INTO tblValorFormula(idnomform,nombre,valor)values('" & idNombreFormula & "','" & Comillas(dgvValores.Item(0, i).Value) & "'," & CDbl(dgvValores.Item(1, i).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")")
+                            iClsManttoTablas.operacion("INSERT INTO tblValorFormula(idnomform,nombre,valor)values('" & idNombreFormula & "','" & ValidarSQL(dgvValores.Item(0, i).Value) & "'," & CDbl(dgvValores.Item(1, i).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")")
                         Else
-                            iClsManttoTablas.operacion("update tblValorFormula set nombre='" & Comillas(dgvValores.Item(0, i).Value) & "',valor=" & CDbl(dgvValores.Item(1, i).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where idvalor=" & dgvValores.Item(2, i).Value)
+                            iClsManttoTablas.operacion("update tblValorFormula set nombre='" & ValidarSQL(dgvValores.Item(0, i).Value) & "',valor=" & CDbl(dgvValores.Item(1, i).Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where idvalor=" & dgvValores.Item(2, i).Value)
                         End If
 
                     End If
@@ -88,7 +88,7 @@ Public Class FrmIng23
                 For i As Integer = 0 To DgvFormulas.RowCount - 1
                     If DgvFormulas.Item(0, i).Value <> "" Then
                         If bNuevoNombre OrElse DgvFormulas.Item(1, i).Value = "0" Then
-                            iClsManttoTablas.operacion("INSERT INTO tblFormulas(idnomform,formula)values('" & idNombreFormula & "','" & Comillas(DgvFormulas.Item(0, i).Value) & "')")
+                            iClsManttoTablas.operacion("INSERT INTO tblFormulas(idnomform,formula)values('" & idNombreFormula & "','" & ValidarSQL(DgvFormulas.Item(0, i).Value) & "')")
                         Else
                             If aFormulaAnt(i).CompareTo(DgvFormulas.Item(0, i).Value) <> 0 Then
                                 Dim sFormulaAnt As String = CStr(DgvFormulas.Item(1, i).Value)
@@ -98,11 +98,11 @@ Public Class FrmIng23
 
 
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & Comillas(sFormulaNue) & "' where SUBSTR(FORMULA,1," & sFormulaAnt.Length + 1 & ")='" & sFormulaAnt & ":'")
+                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & ValidarSQL(sFormulaNue) & "' where SUBSTR(FORMULA,1," & sFormulaAnt.Length + 1 & ")='" & sFormulaAnt & ":'")
                                 Else
-                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & Comillas(sFormulaNue) & "' where SUBSTRING(FORMULA,1," & sFormulaAnt.Length + 1 & ")='" & sFormulaAnt & ":'")
+                                    iClsManttoTablas.operacion("update estruc_producto set formula='" & sFormulaAnt & ":" & ValidarSQL(sFormulaNue) & "' where SUBSTRING(FORMULA,1," & sFormulaAnt.Length + 1 & ")='" & sFormulaAnt & ":'")
                                 End If
-                                iClsManttoTablas.operacion("update tblFormulas set formula='" & Comillas(DgvFormulas.Item(0, i).Value) & "' where idformula=" & DgvFormulas.Item(1, i).Value)
+                                iClsManttoTablas.operacion("update tblFormulas set formula='" & ValidarSQL(DgvFormulas.Item(0, i).Value) & "' where idformula=" & DgvFormulas.Item(1, i).Value)
                             End If
                         End If
                     End If
@@ -110,7 +110,7 @@ Public Class FrmIng23
 
                 desplegar(iCLSdevuelveDts.DevuelveValor("idnomform", _
                                                            "tblnombreformula", _
-                                                           "where nombre='" & Comillas(TxtCodigo.Text) & "'", _
+                                                           "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", _
                                                            "S").Trim)
 
                 'Mostrar Mensaje 
@@ -277,13 +277,13 @@ Public Class FrmIng23
             If DgvFormulas.RowCount > 0 Then
                 If MsgBox("Deseas eliminar todas las fórmulas de la colección", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Dim idFormulaNombre As String
-                    idFormulaNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & Comillas(TxtCodigo.Text) & "'", "S")
+                    idFormulaNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", "S")
                     If idFormulaNombre <> "NULL" Then
                         'Buscamos las formula de la colección
                         Dim dtFormula As DataTable
                         dtFormula = iCLSdevuelveDts.DevuelveDTS("FR.idformula", _
                                                                  "tblnombreformula NFR inner join tblFormulas FR on NFR.idnomform=fr.idnomform", _
-                                                                 "where nombre='" & Comillas(TxtCodigo.Text) & "'", _
+                                                                 "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", _
                                                                  0).Tables(0)
 
 
@@ -341,7 +341,7 @@ Public Class FrmIng23
         Try
             If TxtCodigo.Text <> "" Then
                 Dim sidNombre As String
-                sidNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "WHERE nombre='" & Comillas(TxtCodigo.Text) & "'", "S")
+                sidNombre = iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "WHERE nombre='" & ValidarSQL(TxtCodigo.Text) & "'", "S")
                 If sidNombre <> "NULL" Then
                     desplegar(sidNombre)
                 End If
@@ -586,10 +586,6 @@ Public Class FrmIng23
 
 
         Return strValoresV
-    End Function
-
-    Private Function Comillas(ByVal sTexto As String) As String
-        Return (sTexto & "").Replace("'", "''")
     End Function
 
     Private Sub dgvValores_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvValores.CellBeginEdit

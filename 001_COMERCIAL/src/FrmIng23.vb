@@ -61,16 +61,17 @@ Public Class FrmIng23
                 '...................................................................................
                 '................................GUARDAR...........................................
                 '...................................................................................
-                Dim bNuevoNombre As Boolean = (sOperacion = "Nuevo" OrElse iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", "S") = "NULL")
+                'Buscamos el id del nombre de la formula
+                Dim sIdNombre As String = If(sOperacion = "Nuevo", "NULL", iCLSdevuelveDts.DevuelveValor("idnomform", "tblnombreformula", "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", "S"))
+                Dim bNuevoNombre As Boolean = (sIdNombre = "NULL")
                 If bNuevoNombre Then
                     iClsManttoTablas.operacion("INSERT INTO tblnombreformula(nombre)values('" & ValidarSQL(TxtCodigo.Text) & "')")
-                End If
-
-                'Buscamos el id del nombre de la formula
-                idNombreFormula = iCLSdevuelveDts.DevuelveValor("idnomform", _
+                    sIdNombre = iCLSdevuelveDts.DevuelveValor("idnomform", _
                                                            "tblnombreformula", _
                                                            "where nombre='" & ValidarSQL(TxtCodigo.Text) & "'", _
                                                            "I")
+                End If
+                idNombreFormula = sIdNombre
 
                 'Guardamos los valores de las variables
                 For i As Integer = 0 To dgvValores.RowCount - 1

@@ -3,14 +3,12 @@ Imports AdvancedDataGridView
 Partial Public Class FrmIng13
     Inherits Form
 #Region "Variables a usar en toda la forma"
-    ' Cost of the components of the level expanded last by recursiveHijo.
-    Private dCostoCompHijos As Double
     ''' <summary>
     ''' Expands the components whose padre is codigoP into child nodes of nodoP and into rows of
     ''' resultado. It calls itself for every sub-assembly (comp_mt 1, 2 or 4), so the tree depth
-    ''' follows the structure depth.
+    ''' follows the structure depth. Returns the cost of the components of the level it expands.
     ''' </summary>
-    Private Sub recursiveHijo(ByRef codigoP As String, ByRef padreHijo As String, ByRef dCanPadre As Double, ByRef nodoP As TreeGridNode)
+    Private Function recursiveHijo(ByRef codigoP As String, ByRef padreHijo As String, ByRef dCanPadre As Double, ByRef nodoP As TreeGridNode) As Double
         Dim ds As DataTable
         Dim cnomgto As String
         Dim cnomproducto As String
@@ -237,15 +235,15 @@ recol:
                 iRenPadre = iRen - 1
                 Dim ccodP As String
                 ccodP = ds.Rows(iCan).Item("ccodigoprod").ToString.Trim
-                recursiveHijo(codigo, ccodP, dCanHijo, nodo)
+                Dim dCostoCompHijos As Double = recursiveHijo(codigo, ccodP, dCanHijo, nodo)
                 tgvListaMat.Item(5, iRenPadre).Value = FormatNumber(dCostoCompHijos, OdbConnection.iDecimalesUnidades)
                 ' dCostoComp accumulates across all levels of the expansion.
                 dCostoComp = dCostoComp + dCostoCompNodo - dCostoCompSumado
                 dCostoCompSumado = dCostoCompNodo
             End If
         Next
-        dCostoCompHijos = dCostoCompNodo
-    End Sub
+        Return dCostoCompNodo
+    End Function
 
 #End Region
 

@@ -658,7 +658,7 @@ Public Class FrmIng05
         Try
             ' Only rows with ftrabajo = 1 take part. Rows stored with other ftrabajo values keep
             ' whatever nivel_maq they already have.
-            Dim sF_trab As String = IIf(OdbConnection.sTipoSistema = "AdminPAQ", ".T.", "1")
+            Dim sF_trab As String = ValorFoxPro(True)
             ds = ICLSDevuelveDts.DevuelveDTS("*", "moldes_maquina ", "WHERE idprodu01 = " & producto & " AND cve_molde = " & molde & " AND ftrabajo = " & sF_trab, 0)
             If ds.Tables(0).Rows.Count > 0 Then
                 For Each row As Data.DataRow In ds.Tables(0).Rows 'se dejan en 0 todos los valores de nivel_maq para reordenar por p_hora

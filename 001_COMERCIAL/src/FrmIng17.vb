@@ -442,11 +442,8 @@ Public Class FrmIng17
 				Dim separador() As String = entrada.Split(CChar(","))
 				ultValRegistro = separador.Length - 1
 
-				If a = 0 Then ReDim ColumHeader(ultValRegistro - 1, 1)
-
-
 				If a = 0 Then
-
+					ReDim ColumHeader(ultValRegistro - 1, 1)
 					Dim count As Integer = 1
 					While count < DgvValores.ColumnCount
 						DgvValores.Columns.RemoveAt(count)

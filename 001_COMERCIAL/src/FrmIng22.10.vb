@@ -198,15 +198,8 @@ Partial Public Class FrmIng22
                         MsgBox("El proceso concluyo de froma correcta!!!", MsgBoxStyle.OkOnly)
 
                         '--ACTUALIZACION DE EL COUNT DE impreso EN TBLCUPONES
-                        Dim RowIndexTemp As String
-                        Dim idActTemp As Integer
                         ' Unlike the collection loop, each selected row is handled once.
-                        Dim filasHechas As New List(Of Integer)
-                        For i As Integer = 0 To DgvCupones.SelectedCells.Count - 1 Step +1
-                            RowIndexTemp = DgvCupones.SelectedCells(i).RowIndex
-                            idActTemp = RowIndexTemp.ToString()
-                            If filasHechas.Contains(idActTemp) Then Continue For
-                            filasHechas.Add(idActTemp)
+                        For Each idActTemp As Integer In FilasSeleccionadas()
                             '--new calc impreso
                             Dim tcImpreso As String = iClsDevuelveDts.DevuelveValor("max(impreso) + 1", "tblCupones", "where Cod_barra = " & ValorNumerico(DgvCupones.Item("cod_barra", idActTemp).Value) & " and Estatus = 1", "S")
                             ' Only active coupons (Estatus = 1) are counted and updated, matching

@@ -17,28 +17,26 @@ Partial Public Class FrmIng22
         Dim sLbl11 As String
     End Structure
 
+    ''' <summary>
+    ''' Rows of the selected cells of DgvCupones, each once, in the order of its first selected cell.
+    ''' </summary>
+    Private Function FilasSeleccionadas() As List(Of Integer)
+        Dim filas As New List(Of Integer)
+        For i As Integer = 0 To DgvCupones.SelectedCells.Count - 1
+            If Not filas.Contains(DgvCupones.SelectedCells(i).RowIndex) Then filas.Add(DgvCupones.SelectedCells(i).RowIndex)
+        Next
+        Return filas
+    End Function
+
     Private Sub btnCancelarPartida_Click(sender As Object, e As EventArgs) Handles btnCancelarPartida.Click
-        Dim cancelacion As Integer = 0
         Try
             If DgvCupones.SelectedCells.Count > 0 Then
                 If txtPwd.Text = claveUser Then
                     If MsgBox("Deseas cancelar los cupones seleccionados", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                        Dim iFilas As Integer = DgvCupones.SelectedCells.Count - 1
-                        Dim i As Integer = 0
-                        Dim ilngFila As Integer = 0
-                        Dim FilaSeleccionada As Integer = 0
                         Dim codigo_barras As Integer
-                        Dim filasProcesadas As New System.Collections.Generic.List(Of Integer)
                         Dim algunoFallo As Boolean = False
-                        ' Each selected cell is visited, but a row with several selected cells
-                        ' is processed only once.
-                        For i = 0 To iFilas
-                            'obtiene el renglon de la primer celda seleccionada 
-                            FilaSeleccionada = DgvCupones.SelectedCells.Item(i).RowIndex
-                            'devuelve el renglon seleccionado 
-                            ilngFila = CInt(FilaSeleccionada.ToString)
-                            If filasProcesadas.Contains(ilngFila) Then Continue For
-                            filasProcesadas.Add(ilngFila)
+                        ' A row with several selected cells is processed only once.
+                        For Each ilngFila As Integer In FilasSeleccionadas()
                             ' The bar code is held as an Integer, so it goes into the SQL text as
                             ' a bare number.
                             codigo_barras = DgvCupones.Rows(ilngFila).Cells("cod_barra").Value
@@ -56,15 +54,13 @@ Partial Public Class FrmIng22
                                 ' for example a non-numeric document id, leaves earlier coupons
                                 ' cancelled, and the catch only shows the message.
                                 Generar_Bitacora(CInt(TxtIdDocto.Text.Trim), TxtFolio.Text.Trim, IdUser, DgvCupones.Item("id_act", ilngFila).Value, DgvCupones.Item("cod_barra", ilngFila).Value, DgvCupones.Item("id_cupon", ilngFila).Value, "CANCELACIÓN DE CUPÓN", DgvCupones.Item("id_proceso", ilngFila).Value, DgvCupones.Item("id_conimp", ilngFila).Value)
-                                cancelacion = 1
                             Else
-                                cancelacion = 0
                                 algunoFallo = True
                             End If
                         Next
                         ' The success message is shown only when every selected coupon was
                         ' cancelled.
-                        If cancelacion = 1 AndAlso Not algunoFallo Then
+                        If Not algunoFallo Then
                             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Cupones cancelados correctamente", 4)
                         Else
                             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Algunos cupones no se pueden cancelar, debido a que ya fueron asignados a un operario o ya fueron impresos", 1)

@@ -61,10 +61,8 @@ Partial Public Class FrmIng22
                     Next
                     xi1 = 0
                     yi1 += 56
-                    If pg = 17 Then
-                        e.HasMorePages = False
-                    End If
                 Next
+                ' Only a full page asks for another. The Exit Sub above leaves HasMorePages False.
                 e.HasMorePages = True
             End If
 

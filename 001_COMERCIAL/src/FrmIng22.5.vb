@@ -28,13 +28,13 @@ Partial Public Class FrmIng22
 
     Private Sub TxtPzaxBulto_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtPzaxBulto.KeyUp
         Dim pzasBulto As Double
-        If TxtPzaxBulto.Text <> "" AndAlso Double.TryParse(TxtPzaxBulto.Text, pzasBulto) Then
+        If Double.TryParse(TxtPzaxBulto.Text, pzasBulto) Then
             If pzasBulto > CDbl(0) Then
-                If Convert.ToDouble(IIf(TxtPzaxBulto.Text = "", 0, TxtPzaxBulto.Text)) <= Convert.ToDouble(IIf(TxtTotalProducir.Text = "", 0, TxtTotalProducir.Text)) Then
+                If pzasBulto <= Convert.ToDouble(IIf(TxtTotalProducir.Text = "", 0, TxtTotalProducir.Text)) Then
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 3)
                     ' Rounded up so the last bundle may be partial, e.g. 1000 pieces at 300 per
                     ' bundle gives 4 bundles.
-                    txtTotalBultos.Text = Math.Ceiling(Convert.ToDouble(TxtTotalProducir.Text) / Convert.ToDouble(TxtPzaxBulto.Text))
+                    txtTotalBultos.Text = Math.Ceiling(Convert.ToDouble(TxtTotalProducir.Text) / pzasBulto)
                 Else
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Las piezas por bulto, debe ser menor al total a producir", 4)
                     limpiar()

@@ -8,7 +8,7 @@ Partial Public Class FrmIng24
         Dim clave, codigoPR, nombreProd, unidad, ImageIndex, clavesTot As String
         Dim nodoR As TreeGridNode = New TreeGridNode()
         Dim fuente As New System.Drawing.Font(tgvListaMat.DefaultCellStyle.Font, FontStyle.Bold)
-        Dim daCantidad, daCanPadre, daCanPadre2, mCostoCompuesto, dCanHijo As Double
+        Dim daCantidad, daCanPadre, daCanPadre2, mCostoCompuesto As Double
 
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             dtsRecursiva = ICLSDevuelveDts.DevuelveDTS("EP.padre as padre, EP.codigo as codigo, EP.producto as producto, EP.idprodu01 as cidproducto, '' as ccodigoprod, '' as cnombreprod, EP.Comp_mt as comp_mt, EP.Cantidad as cantidad, EP.Id_Molde as id_molde, EP.Rh as rh, comp_mt as comp_mt, EP.Proceso as proceso, EP.n_optimo as n_optimo, EP.nombre as nombreproc", "ESTRUC_PRODUCTO as EP", "WHERE EP.padre='" & codigoP & "' and comp_mt<>'7' order by EP.comp_mt desc", 0).Tables(0)
@@ -83,7 +83,6 @@ Partial Public Class FrmIng24
                 nodoR.DefaultCellStyle.BackColor = Color.LightSteelBlue
                 nodoR.DefaultCellStyle.ForeColor = Color.Blue
                 nodoR.DefaultCellStyle.Font = fuente
-                dCanHijo = dCanPadre * daCantidad
             Else
                 Dim nodo As TreeGridNode = nodoP.Nodes.Add(codigoPR, nombreProd, clave.Trim, unidad, FormatNumber(daCantidad * dCanPadre, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False), FormatNumber(daCanPadre2, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False), FormatNumber(daCanPadre2 / (daCantidad * dCanPadre), OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False), codigoP, dtsRecursiva(ii).Item("cidproducto").ToString.Trim, dtsRecursiva(ii).Item("comp_mt").ToString.Trim)
                 nodoR = nodo
@@ -105,6 +104,7 @@ Partial Public Class FrmIng24
                 clavesTot = ICLSDevuelveDts.DevuelveValor("codigo", "ESTRUC_PRODUCTO", "WHERE Idprodu01=" & Trim(dtsRecursiva.Rows(ii).Item("cidproducto")) & " and N_Optimo=1  and padre='0'", "S").Trim
                 nodoR.Expand()
                 iRenPadre = iRen - 1
+                Dim dCanHijo As Double = dCanPadre * daCantidad
                 recursiveHijo(clavesTot, dtsRecursiva.Rows(ii).Item("ccodigoprod").ToString.Trim, dCanHijo, nodoR)
                 dCostoComp = dCostoComp + mCostoCompuesto
                 mCostoCompuesto = 0

@@ -25,9 +25,7 @@ Partial Public Class ClsFuncionesSDK
 
         aEspacios = Space(aTamanio)
 
-        If Len(Trim(aCadena)) >= aTamanio Then
-            aCadena = Strings.Left(Trim(aCadena), aTamanio - 1)
-        End If
+        aCadena = Strings.Left(Trim(aCadena), aTamanio - 1)
 
         FaltanEspacios = aTamanio - Len(Trim(aCadena)) - 1
 

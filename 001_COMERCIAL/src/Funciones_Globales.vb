@@ -57,9 +57,7 @@ Module Funciones_Globales
         Dim lDif As Integer
 
         lBlanco = Space(aTamanio)
-        If Len(Trim(aCadena)) >= aTamanio Then
-            aCadena = Left(Trim(aCadena), aTamanio - 1)
-        End If
+        aCadena = Left(Trim(aCadena), aTamanio - 1)
         lDif = aTamanio - Len(Trim(aCadena)) - 1
         aCadena = Trim(aCadena) & Left(lBlanco, lDif) & Chr(0)
         f_RellenaConBlancos = aCadena

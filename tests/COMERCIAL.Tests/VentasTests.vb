@@ -173,12 +173,7 @@ Public Class VentasTests
     <Fact>
     Public Sub EstadoDePedidosEnVentasMuestraLaPartidaSinSeguimiento()
         AbreEmpresaDemo()
-        Dim borra = Sub()
-                        Sql("DELETE FROM seguimiento WHERE cfolio=@p0", 9184)
-                        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9184)
-                        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9184)
-                    End Sub
-        borra()
+        BorraPedido(9184)
         Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CIDCONCEPTODOCUMENTO, CSERIEDOCUMENTO, CFOLIO, CFECHA, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL, CIDAGENTE, CUNIDADESPENDIENTES, CCANCELADO) VALUES (@p0, 2, 2, '', @p0, @p1, 1, 'CLIENTE DEMO SA DE CV', 1, 2.5, 0)", 9184, Today)
         Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CNUMEROMOVIMIENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CUNIDADESPENDIENTES, CPRECIO) VALUES (@p0, @p0, 1, 1, 1, 2.5, 2.5, 90.5)", 9184)
         Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida) VALUES (@p0, 20, 'Planeacion', 'OP', '', 1)", 9184)
@@ -197,7 +192,7 @@ Public Class VentasTests
                 Assert.Equal("SIN LIBERAR", filas(0)("clave").ToString)
             End Using
         Finally
-            borra()
+            BorraPedido(9184)
         End Try
     End Sub
 

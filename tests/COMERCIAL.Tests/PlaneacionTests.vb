@@ -439,7 +439,7 @@ Public Class PlaneacionTests
     <Fact>
     Public Sub AgrupacionDeDosPedidosDelMismoProductoSeGuarda()
         AbreEmpresaDemo()
-        BorraPedidos()
+        BorraPedidos(9628, 9629)
         For Each folio As Integer In {9628, 9629}
             Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CFECHA, CRAZONSOCIAL) VALUES (@p0, 2, @p0, @p1, @p2)", folio, New Date(2030, 1, 10), "CLIENTE " & folio)
             Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CUNIDADES) VALUES (@p0, @p0, 1, @p1), (@p0 + 10, @p0, 2, 1.5)", folio, folio - 9625)
@@ -499,7 +499,7 @@ Public Class PlaneacionTests
         End Using
         Assert.Equal({"9628 MP001 9628", "9628 MP002 9628", "9628 PT001 9628", "9629 MP001 9628", "9629 MP002 0", "9629 PT001 0"},
                      Sql("SELECT orden, codigo, movdestino FROM planea_produccion WHERE orden IN (9628, 9629) AND (movdestino=0 OR cfechaex01=@p0) ORDER BY orden, codigo", New Date(2030, 1, 20)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2)).ToArray)
-        BorraPedidos()
+        BorraPedidos(9628, 9629)
     End Sub
 
     ' Agrupación de órdenes (FRMPLN05): MP002 va bajo PT001 en el pedido 9644 y bajo PT9645 en el 9645, y sólo en
@@ -540,18 +540,15 @@ Public Class PlaneacionTests
     End Sub
 
     Private Shared Sub BorraPedidosConNieto()
-        Sql("DELETE FROM planea_produccion WHERE orden IN (9644, 9645)")
-        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (9644, 9645)")
-        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9644, 9645)")
-        Sql("DELETE FROM seguimiento WHERE cfolio IN (9644, 9645)")
+        BorraPedidos(9644, 9645)
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9645, 9646)")
     End Sub
 
-    Private Shared Sub BorraPedidos()
-        Sql("DELETE FROM planea_produccion WHERE orden IN (9628, 9629)")
-        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (9628, 9629)")
-        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9628, 9629)")
-        Sql("DELETE FROM seguimiento WHERE cfolio IN (9628, 9629)")
+    Private Shared Sub BorraPedidos(folio1 As Integer, folio2 As Integer)
+        Sql("DELETE FROM planea_produccion WHERE orden IN (@p0, @p1)", folio1, folio2)
+        Sql("DELETE FROM admMovimientos WHERE CIDDOCUMENTO IN (@p0, @p1)", folio1, folio2)
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (@p0, @p1)", folio1, folio2)
+        Sql("DELETE FROM seguimiento WHERE cfolio IN (@p0, @p1)", folio1, folio2)
     End Sub
 
     ' Trabajo: pedidos agrupados (FRMPLN04), camino SQL: Nuevo, marcar los pedidos 9630 (3.5 piezas de

@@ -74,6 +74,17 @@ Module Comun
         Return obj.GetType().GetField(nombre, banderas).GetValue(obj)
     End Function
 
+    Sub Asigna(obj As Object, campo As String, valor As Object)
+        obj.GetType().GetField(campo, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(obj, valor)
+    End Sub
+
+    ' Una forma sin su diseño (no corre su constructor), para las que no se arman en Mono.
+    Function SinDiseno(Of T As Form)() As T
+        Dim frm As T = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(T)), T)
+        GC.SuppressFinalize(frm)
+        Return frm
+    End Function
+
     Function Sql(texto As String, ParamArray valores As Object()) As DataTable
         Return ClsFuncionesTK.ConsultaParametros(texto, valores)
     End Function

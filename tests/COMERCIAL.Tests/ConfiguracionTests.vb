@@ -7,10 +7,6 @@ Imports COMERCIAL
 ' tbl00001tk.autoproces), contra la empresa demo del SQL Server sustituto (stubs/sqlserver).
 Public Class ConfiguracionTests
 
-    Private Shared Sub Asigna(obj As Object, campo As String, valor As Object)
-        obj.GetType().GetField(campo, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(obj, valor)
-    End Sub
-
     Private Shared Function Accesos(idUser As Integer) As String()
         Dim dt As DataTable = New CLSdevuelveDts().DevuelveDTS("idacceso", "tblaccesostks", "WHERE iduser=" & idUser & " ORDER BY idacceso").Tables(0)
         Return dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToArray()
@@ -266,8 +262,7 @@ Public Class ConfiguracionTests
 
     ' FrmGen08 no se arma en Mono: una instancia sin diseño con sus ayudantes de datos.
     Private Shared Function Gen08SinDiseno() As FrmGen08
-        Dim frm As FrmGen08 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmGen08)), FrmGen08)
-        GC.SuppressFinalize(frm)
+        Dim frm As FrmGen08 = SinDiseno(Of FrmGen08)()
         Asigna(frm, "ICLSDevuelveDts", New CLSdevuelveDts)
         Asigna(frm, "ICLSManttoTablas", New ClsManttoTablas)
         Return frm

@@ -38,12 +38,10 @@ Public Class PlaneacionTests
         Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, proceso, estado, cantidad, bcierrecos) " &
             "VALUES (9581, 'X01', 'OP', '', '0', 'PT001', 1, 1, 'P9581', 0, 2.5, 0)")
         Try
-            Dim frm As FrmPln02 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmPln02)), FrmPln02)
-            GC.SuppressFinalize(frm)
-            Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-            GetType(FrmPln02).GetField("ICLSDevuelveDts", banderas).SetValue(frm, New CLSdevuelveDts)
-            GetType(FrmPln02).GetField("ICLSLlenaControl", banderas).SetValue(frm, New CLSLlenaControl)
-            GetType(FrmPln02).GetField("sIdConcep", banderas).SetValue(frm, "2")
+            Dim frm As FrmPln02 = SinDiseno(Of FrmPln02)()
+            Asigna(frm, "ICLSDevuelveDts", New CLSdevuelveDts)
+            Asigna(frm, "ICLSLlenaControl", New CLSLlenaControl)
+            Asigna(frm, "sIdConcep", "2")
             Dim avisos As New List(Of String)
             Using CierraAvisos(avisos)
                 Llama(frm, "cargarDatos")
@@ -73,12 +71,10 @@ Public Class PlaneacionTests
         Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9582, 'PNOP', 'Paro 9582', 70), (9583, 'PNOP', 'Extra 9583', 72)")
         Sql("INSERT INTO tiempome (identpp, tipo, fecha, horas, identtc) VALUES (9582, 1, '2030-01-07', 4, 9582)")
         Try
-            Dim frm As FrmPln02 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmPln02)), FrmPln02)
-            GC.SuppressFinalize(frm)
-            Dim banderas As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-            GetType(FrmPln02).GetField("ICLSDevuelveDts", banderas).SetValue(frm, New CLSdevuelveDts)
-            GetType(FrmPln02).GetField("IClsManttoTablas", banderas).SetValue(frm, New ClsManttoTablas)
-            GetType(FrmPln02).GetField("bTiempoME", banderas).SetValue(frm, CByte(2))
+            Dim frm As FrmPln02 = SinDiseno(Of FrmPln02)()
+            Asigna(frm, "ICLSDevuelveDts", New CLSdevuelveDts)
+            Asigna(frm, "IClsManttoTablas", New ClsManttoTablas)
+            Asigna(frm, "bTiempoME", CByte(2))
             frm.grdPartidas = New DataGridView
             frm.grdPartidas.Columns.Add("IDENT", "IDENT")
             frm.grdPartidas.Rows.Add(New Object() {9582})
@@ -88,7 +84,7 @@ Public Class PlaneacionTests
             frm.cboTiempoMuerto = New ComboBox With {.BindingContext = New BindingContext, .ValueMember = "ident",
                 .DataSource = Sql("SELECT descrip, ident FROM tblconceptostk WHERE ident=9583 AND ctipodoc=72")}
             frm.txtTiempoME = New TextBox With {.Text = "1.5"}
-            GetType(FrmPln02).GetProperty("txtTotalTME", banderas).SetValue(frm, New TextBox)
+            GetType(FrmPln02).GetProperty("txtTotalTME", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, New TextBox)
             Llama(frm, "tstGuardar_Click", Nothing, EventArgs.Empty)
             Dim lista As DataTable = CType(frm.dgvTiemposMuertos.DataSource, DataTable)
             Assert.Equal(1.5D, CDec(lista.Rows.Cast(Of DataRow).Single()("Horas")))

@@ -56,8 +56,7 @@ Public Class ReportesTests
         ' El proceso del renglón, que la consulta une por clave (una empresa nueva no trae procesos).
         Sql("INSERT INTO procesos (clave, nombre) VALUES (@p0, @p1)", "P9551", "PROCESO 9551")
         Try
-            Dim frm As FrmGen29 = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(FrmGen29)), FrmGen29)
-            GC.SuppressFinalize(frm)
+            Dim frm As FrmGen29 = SinDiseno(Of FrmGen29)()
             frm.nudAnio2 = New NumericUpDown With {.Maximum = 3000, .Value = 2030}
             frm.cmbMes2 = New ComboBox
             For i As Integer = 1 To 12

@@ -738,15 +738,7 @@ Public Class IngenieriaTests
     <Fact>
     Public Sub MarbetesGuardaElRangoDeLaOrdenElegida()
         AbreEmpresaDemo()
-        SiembraProducto(9646, "PT9646", "PRODUCTO MARBETE")
-        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9646)
-        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir) VALUES ('0', 'O9646', 9646, 1, 9646, 'A', 'OP', '', 'PRODUCTO MARBETE', 100, 0)")
-        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden = @p0", 9646).Rows(0)(0))
-        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9646)
-        Sql("INSERT INTO seguimiento (cfolio, estado, serie) VALUES (9646, 9646, '')")
-        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9646)
-        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9646, '9646', 'TERMINADA', 9646)")
-        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Dim ident As Integer = SiembraOrdenMarbetes(9646, "PRODUCTO MARBETE")
         Dim avisos As New List(Of String)
         Dim pendientes As New List(Of String)
         Dim rejilla As Integer
@@ -765,10 +757,7 @@ Public Class IngenieriaTests
             rejilla = frm.DgvPedidos.RowCount
         End Sub)
         Dim dt As DataTable = Sql("SELECT id_prod, marb_ini, marb_fin, marb_total FROM tblmarbetes WHERE id_docto = @p0 ORDER BY marb_ini", ident)
-        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
-        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9646)
-        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9646)
-        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9646)
+        BorraOrdenMarbetes(9646, ident)
         Assert.Equal({"Guardado correctamente", "No se pueden cargar mas marbetes de los pendientes", "Guardado correctamente"}, avisos.ToArray)
         ' Producir 0: pendiente la cantidad de la orden (100), que baja con cada rango guardado.
         Assert.Equal({"100", "50", "50", "0"}, pendientes.ToArray)
@@ -784,15 +773,7 @@ Public Class IngenieriaTests
     <Fact>
     Public Sub MarbetesCambiaElRangoGuardadoSinPendientes()
         AbreEmpresaDemo()
-        SiembraProducto(9647, "PT9647", "PRODUCTO MARBETE DOS")
-        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9647)
-        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir) VALUES ('0', 'O9647', 9647, 1, 9647, 'A', 'OP', '', 'PRODUCTO MARBETE DOS', 100, 0)")
-        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden = @p0", 9647).Rows(0)(0))
-        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9647)
-        Sql("INSERT INTO seguimiento (cfolio, estado, serie) VALUES (9647, 9647, '')")
-        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9647)
-        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (9647, '9647', 'TERMINADA', 9647)")
-        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Dim ident As Integer = SiembraOrdenMarbetes(9647, "PRODUCTO MARBETE DOS")
         Sql("INSERT INTO tblmarbetes (fecha, id_docto, id_prod, marb_ini, marb_fin, marb_total, observac) VALUES (@p0, @p1, 9647, 1, 100, 100, '')", Date.Today, ident)
         Dim avisos As New List(Of String)
         Dim pendientes As New List(Of String)
@@ -808,15 +789,34 @@ Public Class IngenieriaTests
             pendientes.Add(frm.txtPendientes.Text)
         End Sub)
         Dim dt As DataTable = Sql("SELECT marb_ini, marb_fin, marb_total FROM tblmarbetes WHERE id_docto = @p0", ident)
-        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
-        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9647)
-        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", 9647)
-        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", 9647)
+        BorraOrdenMarbetes(9647, ident)
         BorraSiembra()
         Assert.Equal({"Guardado correctamente"}, avisos.ToArray)
         Assert.Equal({"0", "10"}, pendientes.ToArray)
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(90, CInt(dt.Rows(0)("marb_total")))
+    End Sub
+
+    ' Orden de marbetes de 100 piezas (producir 0) del producto PT<orden>, con su seguimiento y su estado
+    ' (concepto) y sin marbetes; da el ident de su renglón del plan.
+    Private Shared Function SiembraOrdenMarbetes(orden As Integer, nombre As String) As Integer
+        SiembraProducto(orden, "PT" & orden, nombre)
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", orden)
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir) VALUES ('0', @p1, @p0, 1, @p0, 'A', 'OP', '', @p2, 100, 0)", orden, "O" & orden, nombre)
+        Dim ident As Integer = CInt(Sql("SELECT ident FROM planea_produccion WHERE orden = @p0", orden).Rows(0)(0))
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", orden)
+        Sql("INSERT INTO seguimiento (cfolio, estado, serie) VALUES (@p0, @p0, '')", orden)
+        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", orden)
+        Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (@p0, @p1, 'TERMINADA', @p0)", orden, CStr(orden))
+        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Return ident
+    End Function
+
+    Private Shared Sub BorraOrdenMarbetes(orden As Integer, ident As Integer)
+        Sql("DELETE FROM tblmarbetes WHERE id_docto = @p0", ident)
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", orden)
+        Sql("DELETE FROM seguimiento WHERE cfolio = @p0", orden)
+        Sql("DELETE FROM tblconceptostk WHERE ident = @p0", orden)
     End Sub
 
     ' Orden 9670A->OP de PT9670 (proceso P97) con su materia MP9671 y dos movimientos del

@@ -33,7 +33,7 @@ Partial Public Class FrmPln06
                 lstFormulas.Add(cad)
             End If
             If dtEstructura(index).Item(5) < 50 Then
-                formulas(iClsDevuelveDts.DevuelveValor("codigo", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admProductos") & " M05 on EP.idprodu01=M05." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "CIDPRODUCTO"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01='", "CCODIGOPRODUCTO='") & Replace(Convert.ToString(dtEstructura(index).Item(1)), "'", "''") & "' and padre='0'", "S"))
+                formulas(iClsDevuelveDts.DevuelveValor("codigo", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admProductos") & " M05 on EP.idprodu01=M05." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "CIDPRODUCTO"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01='", "CCODIGOPRODUCTO='") & Replace(Convert.ToString(dtEstructura(index).Item(0)), "'", "''") & "' and padre='0'", "S"))
             End If
         Next
 #Enable Warning
@@ -175,7 +175,7 @@ Partial Public Class FrmPln06
             ' The new line starts at the warehouse column of the next row.
             DgvPedidos.CurrentCell = DgvPedidos(Calmacen.Index, DgvPedidos.CurrentRow.Index + 1)
             columna = DgvPedidos.CurrentCell.ColumnIndex
-            ubicarCelda(2, DgvPedidos.CurrentRow.Index + 1)
+            ubicarCelda(2, DgvPedidos.CurrentRow.Index)
         End If
     End Sub
 #End Region

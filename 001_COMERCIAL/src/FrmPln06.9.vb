@@ -64,10 +64,10 @@ Partial Public Class FrmPln06
                 If existeRegistro = 0 Then
                     ' New rows are tagged with tipo 'OP', which marks them as belonging to a
                     ' production order.
-                    iClsManttoTablas.operacion("insert into tblEstrucCaracteristicas(idcodpad,idprodu01,idcaract01,idcaract02,idcaract03,cantidad,tipo) values('" & iIdUltimoMov & "'," & idProducto & "," & idCaract1 & "," & idCaract2 & "," & idCaract3 & "," & cantidad & ",'OP')")
+                    iClsManttoTablas.operacion("insert into tblEstrucCaracteristicas(idcodpad,idprodu01,idcaract01,idcaract02,idcaract03,cantidad,tipo) values('" & iIdUltimoMov & "'," & idProducto & "," & idCaract1 & "," & idCaract2 & "," & idCaract3 & "," & cantidad.ToString(Globalization.CultureInfo.InvariantCulture) & ",'OP')")
                 Else
                     ' para modificar tblEstrucCaracteristicas
-                    iClsManttoTablas.operacion("update tblEstrucCaracteristicas set idcaract01=" & idCaract1 & ",idcaract02=" & idCaract2 & ",idcaract03=" & idCaract3 & ",cantidad=" & cantidad & "WHERE idvalor=" & existeRegistro)
+                    iClsManttoTablas.operacion("update tblEstrucCaracteristicas set idcaract01=" & idCaract1 & ",idcaract02=" & idCaract2 & ",idcaract03=" & idCaract3 & ",cantidad=" & cantidad.ToString(Globalization.CultureInfo.InvariantCulture) & " WHERE idvalor=" & existeRegistro)
                 End If
             End If
         Next

@@ -87,7 +87,7 @@ Public Class FrmReportes02
     Public Sub setIEnumerable(ByVal nombreDt As String, ByVal dt As DataTable)
     End Sub
     Public Sub setParametros(ByVal nombreParam As String, ByVal valorParam As String)
-        ReportViewer3.LocalReport.SetParameters(listaParametros)
+        ReportViewer3.LocalReport.SetParameters(New ReportParameter(nombreParam, valorParam))
 
     End Sub
 

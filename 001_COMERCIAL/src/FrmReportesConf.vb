@@ -39,6 +39,8 @@ Public Class FrmReportesConf
     End Sub
     Public Sub setParametros(ByVal nombreParam As String, ByVal valorParam As String)
         Try
+            listaParametros.RemoveAll(Function(p) p.Name = nombreParam)
+            listaParametros.Add(New ReportParameter(nombreParam, valorParam))
             ReportViewer1.LocalReport.SetParameters(listaParametros)
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -30,7 +30,7 @@ Public Class FrmRpAlm02
                     TIME_ESPERA += 1
                 End If
 
-                If TIME_ESPERA = NudTiempo.Value Then
+                If TIME_ESPERA >= NudTiempo.Value Then
                     TIME_ESPERA = 0
                     ' Cleared before each check so the completion handler sends mail for this
                     ' round; outlookMen sets it again after a send.
@@ -76,18 +76,19 @@ Public Class FrmRpAlm02
                 AProd = IDDTS.DevuelveDTS(" M5.CIDPRODU01, M5.CCODIGOP01 AS CODIGO, M5.CNOMBREP01 AS NOMBRE, M16.CEXISTEN01, M16.CEXISTEN02, M16.CIDALMACEN, M3.CCODIGOA01, M3.CNOMBREA01 ", " MGW10005 M5 INNER JOIN  MGW10016 M16  ON M5.CIDPRODU01=M16.CIDPRODU01 INNER JOIN MGW10003 M3 ON M3.CIDALMACEN=M16.CIDALMACEN ", "", 0).Tables(0)
             End If
         Catch ex As Exception
+            AProd = Nothing
             MessageBox.Show(ex.Message)
         End Try
         
     End Sub
 
     ''' <summary>
-    ''' This runs on the UI thread, so it may touch controls. If DoWork failed on the first run,
+    ''' This runs on the UI thread, so it may touch controls. If DoWork failed on this run,
     ''' AProd is Nothing and the next line throws into the Catch.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
-          
+            cadenas = ""
             Dim contador As Integer = 0
             Dim contadorM As Integer = 0
             Dim INEmail As Integer = 1
@@ -105,14 +106,13 @@ Public Class FrmRpAlm02
                     IDAlmacen = AProd.Rows(i).Item(5).ToString
                     PExcistenias = FTK.ExistenciasAdmin(IDProd, "cidalmacen=" & IDAlmacen)
 
-                    ' The filter matches any warehouse row of this product, not only the row for
-                    ' IDAlmacen. CEXISTEN01 acts as the minimum here and CEXISTEN02 as the
-                    ' maximum.
-                    FRows = AProd.[Select]("cidprodu01=" & IDProd & " AND cexisten01>" & PExcistenias)
+                    ' The filter matches only the row of this product for IDAlmacen. CEXISTEN01
+                    ' acts as the minimum here and CEXISTEN02 as the maximum.
+                    FRows = AProd.[Select]("cidprodu01=" & IDProd & " AND cidalmacen=" & IDAlmacen & " AND cexisten01>" & PExcistenias)
                     If FRows.Count = 0 Then
                         ' This is only computed when the minimum check finds nothing, so
                         ' below-minimum wins over above-maximum.
-                        FrowsM = AProd.[Select]("cidprodu01=" & IDProd & " AND cexisten02<" & PExcistenias)
+                        FrowsM = AProd.[Select]("cidprodu01=" & IDProd & " AND cidalmacen=" & IDAlmacen & " AND cexisten02<" & PExcistenias)
                     End If
 
                     If FRows.Count > 0 Then
@@ -138,8 +138,8 @@ Public Class FrmRpAlm02
                         Else
                             If FRows.Count = 0 And FrowsM.Count = 0 Then
                                 ' Each in-range product ID is added with a trailing comma, as in
-                                ' "12,15,". The field is never cleared in this form, so it carries
-                                ' over between checks.
+                                ' "12,15,". The field is cleared at the start of each check, so it
+                                ' holds only this check's products.
                                 cadenas += AProd.Rows(i).Item("cidprodu01").ToString.Trim & ","
                             End If
                         End If

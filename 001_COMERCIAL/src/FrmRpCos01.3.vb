@@ -4,7 +4,7 @@ Partial Public Class FrmRpCos01
     Private Sub btnRegresaUno_Click(sender As Object, e As EventArgs) Handles btnRegresaUno.Click
 
         Try
-            If dgvDestino.RowCount > -1 Then
+            If dgvDestino.RowCount > 0 AndAlso dgvDestino.CurrentRow IsNot Nothing Then
                 ' Copy the current row's four cells before deleting it, since the delete changes
                 ' the grid's current row.
                 dtOrdProd.Rows.Add(dgvDestino.Item(0, dgvDestino.CurrentRow.Index).Value,

@@ -84,16 +84,11 @@ Partial Public Class FrmRpCos01
                     If cmbFolioInicio.Text.Trim = cmbFolioFin.Text.Trim Then
                         sCadenaOrden = "WHERE seccion<=2 AND ident=" & CLng(cmbFolioInicio.SelectedValue).ToString()
                     Else
-                        If dFolI > dFolF Then
-                            sCadenaOrden = "WHERE seccion<=2 and bActiva =" & bAct & " AND (ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(planea_produccion.folio,2,len(planea_produccion.folio))))>=" & dFolF & _
-                                " and ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(planea_produccion.folio,2,len(planea_produccion.folio))))<=" & dFolI & ")"
-                        Else
-                            ' The value compared is orden as text followed by folio from its
-                            ' second character. SUBSTR or SUBSTRING is chosen because the two
-                            ' database engines name the function differently.
-                            sCadenaOrden = "WHERE seccion<=2 and bActiva =" & bAct & " AND (ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(planea_produccion.folio,2,len(planea_produccion.folio))))>=" & dFolI & _
-                            " and ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(planea_produccion.folio,2,len(planea_produccion.folio))))<=" & dFolF & ")"
-                        End If
+                        ' The value compared is orden as text followed by folio from its
+                        ' second character. SUBSTR or SUBSTRING is chosen because the two
+                        ' database engines name the function differently.
+                        sCadenaOrden = "WHERE seccion<=2 and bActiva =" & bAct & " AND (ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(planea_produccion.folio,2,len(planea_produccion.folio))))>=" & dFolI & _
+                        " and ltrim(rtrim(str(orden,50))) + ltrim(rtrim(" & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "SUBSTR", "SUBSTRING") & "(planea_produccion.folio,2,len(planea_produccion.folio))))<=" & dFolF & ")"
 
                     End If
                 End If
@@ -223,9 +218,9 @@ Partial Public Class FrmRpCos01
                     MsgBox("No existe información con este rango de fecha inténtelo nuevamente cambiando el rango de fechas", MsgBoxStyle.OkOnly, "LORLEREL i Producción")
                     Exit Sub
                 Else
-                    ' When both ranges were found, the OP delivery range is used and the
+                    ' When a delivery range was found, the OP delivery range is used and any
                     ' consumption range is ignored.
-                    If iEntregas = 2 And iConsumo = 1 Then
+                    If iEntregas = 2 Then
                         sCadenaOrden = "WHERE seccion<=2 AND tipodoc='OP' AND (ident>=" & sIniOp & " and ident<=" & sFinOp & ")"
                     ElseIf iEntregas = 0 And iConsumo = 1 Then
                         sCadenaOrden = "WHERE seccion<=2 AND tipodoc='P' AND (ident>=" & vSalIni & " and ident<=" & vSalFin & ")"

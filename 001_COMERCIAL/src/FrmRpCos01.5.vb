@@ -42,9 +42,8 @@ Partial Public Class FrmRpCos01
     End Sub
 
     ''' <summary>
-    ''' Real against estimated consumption layout. It sets only C01 to C19. C20 to C22 keep the
-    ''' heading and visibility left by the previous layout, so after gridConsumos, C20 still shows
-    ''' "Parcialidades".
+    ''' Real against estimated consumption layout. It sets only C01 to C20. C21 and C22 keep the
+    ''' heading and visibility left by the previous layout.
     ''' </summary>
     Private Sub gridRealConsumo()
         C01.HeaderText = "Ord Prod" : C01.Visible = True
@@ -66,10 +65,11 @@ Partial Public Class FrmRpCos01
         C17.HeaderText = "" : C17.Visible = False
         C18.HeaderText = "" : C18.Visible = False
         C19.HeaderText = "" : C19.Visible = False
+        C20.HeaderText = "" : C20.Visible = False
     End Sub
 
     ''' <summary>
-    ''' Delivered production layout. It sets only C01 to C19, so C20 to C22 keep whatever the
+    ''' Delivered production layout. It sets only C01 to C20, so C21 and C22 keep whatever the
     ''' previous layout left on them.
     ''' </summary>
     Private Sub gridEntregas()
@@ -93,6 +93,7 @@ Partial Public Class FrmRpCos01
         C17.HeaderText = "" : C17.Visible = False
         C18.HeaderText = "" : C18.Visible = False
         C19.HeaderText = "" : C19.Visible = False
+        C20.HeaderText = "" : C20.Visible = False
     End Sub
 
     ''' <summary>
@@ -123,7 +124,7 @@ Partial Public Class FrmRpCos01
     End Sub
 
     ''' <summary>
-    ''' Service charges layout. It sets only C01 to C19, so C20 to C22 keep whatever the previous
+    ''' Service charges layout. It sets only C01 to C20, so C21 and C22 keep whatever the previous
     ''' layout left on them.
     ''' </summary>
     Private Sub gridServicios()
@@ -146,6 +147,7 @@ Partial Public Class FrmRpCos01
         C17.HeaderText = "" : C17.Visible = False
         C18.HeaderText = "" : C18.Visible = False
         C19.HeaderText = "" : C19.Visible = False
+        C20.HeaderText = "" : C20.Visible = False
     End Sub
 
 End Class

@@ -55,7 +55,7 @@ Partial Public Class FrmRpCos01
                         If dt.Rows(Y).Item("serie").ToString().Trim() = 1 Then
                             dts2 = iCLSdevuelveDts.DevuelveDTS("distinct ccodigop01,mgw10005.cnombrep01,mgw10005.cidprodu01,cantidad,reservado,seriedoc,'' as cobserva01, serie, proceso", "planea_produccion inner join mgw10005 on planea_produccion.idprodu01=mgw10005.cidprodu01 left join mgw10010 ON (IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))=mgw10010.ctextoex01) and mgw10010.CIMPORTE03 = " & dt.Rows(Y).Item("serie") & " and mgw10010.ciddocum02=33", "WHERE padre='" & dt.Rows(Y).Item("codigo") & "' and orden=" & dts.Rows(X).Item("orden") & " AND tipodoc='" & dts.Rows(X).Item("tipodoc") & "' AND folio='" & dts.Rows(X).Item("folio").ToString().Trim() & "' and seccion<7 and seriedoc='" & dts.Rows(X).Item("seriedoc").ToString().Trim() & "'", 0).Tables(0)
                         Else
-                            dts2 = iCLSdevuelveDts.DevuelveDTS("distinct M5.CCODIGOP01,M5.CNOMBREP01,M5.CIDPRODU01,planeaseries.cantidad,planea_produccion.reservado,planea_produccion.seriedoc,'' as cobservamov, serie, proceso", "planea_produccion inner join planeaseries on planea_produccion.ident = planeaseries.identpp inner join mgw10005 M5 on planeaseries.idprodu01=M5.CIDPRODU01 left JOIN mgw10010 ON (IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))=admMovimientos.CTEXTOEX01) and mgw10010.CIMPORTE03 = " & dt.Rows(Y).Item("codigo") & " and mgw10010.ciddocum02=33", "WHERE planeaseries.identpp = " & dt.Rows(Y).Item("ident") & " and planeaseries.padre = '" & dt.Rows(Y).Item("codigo").ToString().Trim() & "' and planeaseries.seccion<7", 0).Tables(0)
+                            dts2 = iCLSdevuelveDts.DevuelveDTS("distinct M5.CCODIGOP01,M5.CNOMBREP01,M5.CIDPRODU01,planeaseries.cantidad,planea_produccion.reservado,planea_produccion.seriedoc,'' as cobservamov, serie, proceso", "planea_produccion inner join planeaseries on planea_produccion.ident = planeaseries.identpp inner join mgw10005 M5 on planeaseries.idprodu01=M5.CIDPRODU01 left JOIN mgw10010 ON (IIF(seriedoc='',RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc)),RTRIM(LTRIM(STR(orden)+folio))+'->'+RTRIM(LTRIM(tipodoc))+'_'+RTRIM(LTRIM(seriedoc)))=mgw10010.ctextoex01) and mgw10010.CIMPORTE03 = " & dt.Rows(Y).Item("serie") & " and mgw10010.ciddocum02=33", "WHERE planeaseries.identpp = " & dt.Rows(Y).Item("ident") & " and planeaseries.padre = '" & dt.Rows(Y).Item("codigo").ToString().Trim() & "' and planeaseries.seccion<7", 0).Tables(0)
                         End If
 
                     Else 'lorlereli
@@ -78,7 +78,7 @@ Partial Public Class FrmRpCos01
 
                         If (CDbl(CStr(iCLSdevuelveDts.DevuelveValor("count(idprodp)", "sustitucionmulti", "WHERE idprodp=" + dts2.Rows(Z).Item(2).ToString().Trim(), "S")))) > 0 Then
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                SCadenaCambio = CStr(iCLSdevuelveDts.DevuelveValor("sum(CUNIDADES)as total", "mgw10010", "WHERE ctextoex01='" + dts.Rows(X).Item("folio").ToString().Trim() + "' AND ciddocum02=33 and cidprodu01 in (select idprodh from sustitucionmulti where idprodp = " & dts2.Rows(Z).Item("cidprodu01") & ") AND CIMPORTE04 =" & dt.Rows(Y).Item("codigo"), "I")).Trim()
+                                SCadenaCambio = CStr(iCLSdevuelveDts.DevuelveValor("sum(CUNIDADES)as total", "mgw10010", "WHERE ctextoex01='" + dts.Rows(X).Item("ordprod").ToString().Trim() + "' AND ciddocum02=33 and cidprodu01 in (select idprodh from sustitucionmulti where idprodp = " & dts2.Rows(Z).Item("cidprodu01") & ") AND CIMPORTE04 =" & dt.Rows(Y).Item("codigo"), "I")).Trim()
                             Else
                                 SCadenaCambio = CStr(iCLSdevuelveDts.DevuelveValor("sum(CUNIDADES)as total", "planea_produccion PP inner join tblplaneamov PM on PP.ident=PM.idplanea inner join  admMovimientos M10 on PM.idmovim=M10.CIDMOVIMIENTO", "WHERE CTEXTOEXTRA1='" + dts.Rows(X).Item("ordprod").ToString().Trim() + "' AND CIDDOCUMENTODE=33 and CIDPRODUCTO in (select idprodh from sustitucionmulti where idprodp = " & dts2.Rows(Z).Item("cidproducto") & ") AND CIMPORTEEXTRA4 =" & dt.Rows(Y).Item("codigo") & " and grupo=" & dt.Rows(Y).Item("codigo"), "I")).Trim()
                             End If
@@ -228,6 +228,17 @@ Partial Public Class FrmRpCos01
 
                         dgvReporte.Rows.Add(dts.Rows(X).Item("ordprod"), dt.Rows(Y).Item(0), dt.Rows(Y).Item(1), dts2.Rows(Z).Item(0), sNombreInsumo, FormatNumber(rRealConsumidoAC, OdbConnection.iDecimalesUnidades), FormatNumber(rCantReq0, OdbConnection.iDecimalesUnidades), FormatNumber(sDevoluciones, OdbConnection.iDecimalesUnidades), FormatNumber(rRealConsumidoAC + rCantReq0 - CDbl(sDevoluciones), OdbConnection.iDecimalesUnidades), FormatNumber(rRealConsumidoORD, OdbConnection.iDecimalesUnidades), FormatNumber(rRealConsumidoAC + rCantReq0 - CDbl(sDevoluciones) - rRealConsumidoORD, OdbConnection.iDecimalesUnidades), sPorcDif, FormatNumber((rRealConsumidoAC + rCantReq0 - CDbl(sDevoluciones)) * CDbl(scostoh), OdbConnection.iDecimalesUnidades), FormatNumber(rRealConsumidoORD * CDbl(scostoh), OdbConnection.iDecimalesUnidades), FormatNumber(rTotalDif - rCantReq1, OdbConnection.iDecimalesUnidades), FormatNumber(rTotal3, OdbConnection.iDecimalesUnidades) & "%", "", "", "", dts2.Rows(Z).Item("seriedoc"), dts2.Rows(Z).Item("proceso"), FormatNumber(dts2.Rows(Z).Item("cantidad"), OdbConnection.iDecimalesUnidades))
                         Dim iFila As Integer = dgvReporte.Rows.Count - 1
+                        rTotalConsumido = CDbl(dgvReporte.Rows(iFila).Cells(5).Value)
+                        rTotalAdicional = CDbl(dgvReporte.Rows(iFila).Cells(6).Value)
+                        rTotalDevoluciones = CDbl(dgvReporte.Rows(iFila).Cells(7).Value)
+                        rTotalNeto = CDbl(dgvReporte.Rows(iFila).Cells(8).Value)
+                        rTotalRequerido = CDbl(dgvReporte.Rows(iFila).Cells(9).Value)
+                        rTotalDifCant = CDbl(dgvReporte.Rows(iFila).Cells(10).Value)
+                        rTotalPorcDif = (rRealConsumidoAC + rCantReq0 - CDbl(sDevoluciones)) * 100 / rRealConsumidoORD - 100
+                        rTotalCostoReal = CDbl(dgvReporte.Rows(iFila).Cells(12).Value)
+                        rTotalCostoEst = CDbl(dgvReporte.Rows(iFila).Cells(13).Value)
+                        rTotalDifCosto = CDbl(dgvReporte.Rows(iFila).Cells(14).Value)
+                        rTotalPorcCosto = rTotal3
 
                         For W As Integer = 0 To dts3.Rows.Count - 1
                             If rdbEstandar.Checked = True Then
@@ -301,7 +312,7 @@ Partial Public Class FrmRpCos01
                                 rFactor = CDbl(iCLSdevuelveDts.DevuelveValor("UC.factconv", "sustitucionmulti SM inner join admProductos M05 on SM.idprodh=M05.CIDPRODUCTO inner join unidad_conversion UC on SM.idprodp=UC.cidprodu01", "WHERE M05.CCODIGOPRODUCTO='" & dts3.Rows(W).Item("CCODIGOPRODUCTO") & "'", "I"))
                             End If
                             If rFactor > 0 Then
-                                Dim rCantFactorSust As Double = CDbl(FormatNumber(rRealConsumidoORD * rFactor, 2))
+                                Dim rCantFactorSust As Double = CDbl(FormatNumber(CDbl(dts2.Rows(Z).Item("reservado")) * rFactor, 2))
                                 rCantReq1 = CDbl(FormatNumber(rCantReq1 * rFactor, OdbConnection.iDecimalesUnidades))
                                 rRealConsumidoORD = rCantFactorSust
                                 sNombreInsumo = "*" & sNombreInsumo
@@ -317,6 +328,9 @@ Partial Public Class FrmRpCos01
                                 sDevoluciones = "0"
                             End If
 
+                            If scostoh = "NULL" Or scostoh = "" Then
+                                scostoh = "0"
+                            End If
                             rTotalDif = CDbl(FormatNumber((rRealConsumidoAC + rCantReq0 - CDbl(sDevoluciones)) * CDbl(scostoh), OdbConnection.iDecimalesUnidades))
                             rCantReq1 = CDbl(FormatNumber(CDbl(dts2.Rows(Z).Item("reservado")) * CDbl(scostoh), OdbConnection.iDecimalesUnidades))
                             If rCantReq1 = 0 Or Double.IsNaN(rCantReq1) Then
@@ -335,10 +349,6 @@ Partial Public Class FrmRpCos01
                             If dts2.Rows(Z).Item("seriedoc").ToString().Trim() = "MA-3" Then
                                 rRealConsumidoORD = 0
                                 sPorcDif = FormatNumber(0, OdbConnection.iDecimalesUnidades) & "%"
-                            End If
-
-                            If scostoh = "NULL" Or scostoh = "" Then
-                                scostoh = "0"
                             End If
 
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then

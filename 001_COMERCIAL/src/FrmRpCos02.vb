@@ -25,7 +25,7 @@ Public Class FrmRpCos02
         Try
             Dim dtsProductos As DataTable
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                dtsProductos = ICLSdevuelveDts.DevuelveDTS("folio Código,IIF(cnombrep01=NULL,nomgtoext,cnombrep01) Descripción,folio identificador", "transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto LEFT JOIN mgw10005 M05 ON (TM.idprod=M05.cidprodu01 and CTIPOPRO01=3) LEFT JOIN tblgextras GE ON (TM.idprod=GE.idgtoext and tipogasto='NOR')", "where concep='CT'", 0).Tables(0)
+                dtsProductos = ICLSdevuelveDts.DevuelveDTS("folio Código,IIF(ISNULL(cnombrep01),nomgtoext,cnombrep01) Descripción,folio identificador", "transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto LEFT JOIN mgw10005 M05 ON (TM.idprod=M05.cidprodu01 and CTIPOPRO01=3) LEFT JOIN tblgextras GE ON (TM.idprod=GE.idgtoext and tipogasto='NOR')", "where concep='CT'", 0).Tables(0)
             Else
                 ' Description is the product name when the product has type 3, otherwise the name
                 ' of the NOR extra expense with that id.

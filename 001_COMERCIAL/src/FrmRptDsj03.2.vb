@@ -13,8 +13,8 @@ Partial Public Class FrmRptDsj03
         txtCodProc2.Enabled = IIf(bProc2 = True, True, False)
         txtDesProc1.Enabled = IIf(bProc1 = True, True, False)
         txtDesProc2.Enabled = IIf(bProc2 = True, True, False)
-        btnProc1.Enabled = IIf(btnOper1.Enabled = True, True, False)
-        btnProc2.Enabled = IIf(btnOper2.Enabled = True, True, False)
+        btnProc1.Enabled = IIf(bProc1 = True, True, False)
+        btnProc2.Enabled = IIf(bProc2 = True, True, False)
 
         Dim Tabla As Data.DataTable
         ' Rows are sorted by idoperario, so the first and last rows give the widest default

@@ -124,7 +124,7 @@ Partial Public Class FrmRptIng22
         If chkFolioOP.Checked = True Then
 
             txtFolioIni.Enabled = 1
-            txtFolioFin.Enabled = 0
+            txtFolioFin.Enabled = 1
             btnFolioIni.Enabled = 1
             btnFolioFin.Enabled = 1
 

@@ -43,7 +43,7 @@ Partial Public Class FrmRptIng22
                 ' Compares the hidden Ids, not the shown codes, and an empty Id counts as 0. When
                 ' the end Id is below the start Id a warning is shown; otherwise the message area
                 ' is cleared with empty text.
-                If IIf(Me.txtProdPadreFinId.Text > "", Me.txtProdPadreFinId.Text, 0) < IIf(Me.txtProdPadreIniId.Text > "", Me.txtProdPadreIniId.Text, 0) Then
+                If IIf(Me.txtProdPadreFinId.Text > "", Val(Me.txtProdPadreFinId.Text), 0) < IIf(Me.txtProdPadreIniId.Text > "", Val(Me.txtProdPadreIniId.Text), 0) Then
                     iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El producto final no puede ser menor al inicial", OdbConnection.TIPOMSG.Info)
                     incidencia = OdbConnection.ERRORES.ENTEROMENOR
                 Else
@@ -86,7 +86,7 @@ Partial Public Class FrmRptIng22
             ' The check is skipped until the end lot has a code.
             If Me.txtLoteProdFin.Text > "" Then
                 ' Compares the max(Id) values stored for each lot, with an empty Id counting as 0.
-                If IIf(Me.txtLoteProdFinId.Text > "", Me.txtLoteProdFinId.Text, 0) < IIf(Me.txtLoteProdIniId.Text > "", Me.txtLoteProdIniId.Text, 0) Then
+                If IIf(Me.txtLoteProdFinId.Text > "", Val(Me.txtLoteProdFinId.Text), 0) < IIf(Me.txtLoteProdIniId.Text > "", Val(Me.txtLoteProdIniId.Text), 0) Then
                     iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El lote final no puede ser menor al inicial", OdbConnection.TIPOMSG.Info)
                     incidencia = OdbConnection.ERRORES.ENTEROMENOR
                 Else
@@ -124,7 +124,7 @@ Partial Public Class FrmRptIng22
 
             ' The check is skipped until the start lot has a code.
             If Me.txtLoteProdIni.Text > "" Then
-                If IIf(Me.txtLoteProdFinId.Text > "", Me.txtLoteProdFinId.Text, 0) < IIf(Me.txtLoteProdIniId.Text > "", Me.txtLoteProdIniId.Text, 0) Then
+                If IIf(Me.txtLoteProdFinId.Text > "", Val(Me.txtLoteProdFinId.Text), 0) < IIf(Me.txtLoteProdIniId.Text > "", Val(Me.txtLoteProdIniId.Text), 0) Then
                     iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El lote final no puede ser menor al inicial", OdbConnection.TIPOMSG.Info)
                     incidencia = OdbConnection.ERRORES.ENTEROMENOR
                 Else
@@ -162,7 +162,7 @@ Partial Public Class FrmRptIng22
             Me.txtLoteComIniId.Text = stIDcodigo
             ' The check is skipped until the end component lot has a code.
             If Me.txtLoteComFin.Text > "" Then
-                If IIf(Me.txtLoteComFinId.Text > "", Me.txtLoteComFinId.Text, 0) < IIf(Me.txtLoteComIniId.Text > "", Me.txtLoteComIniId.Text, 0) Then
+                If IIf(Me.txtLoteComFinId.Text > "", Val(Me.txtLoteComFinId.Text), 0) < IIf(Me.txtLoteComIniId.Text > "", Val(Me.txtLoteComIniId.Text), 0) Then
                     iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El lote final no puede ser menor al inicial", OdbConnection.TIPOMSG.Info)
                     incidencia = OdbConnection.ERRORES.ENTEROMENOR
                 Else
@@ -199,7 +199,7 @@ Partial Public Class FrmRptIng22
             Me.txtLoteComFinId.Text = stIDcodigo
             ' The check is skipped until the start component lot has a code.
             If Me.txtLoteComIni.Text > "" Then
-                If IIf(Me.txtLoteComFinId.Text > "", Me.txtLoteComFinId.Text, 0) < IIf(Me.txtLoteComIniId.Text > "", Me.txtLoteComIniId.Text, 0) Then
+                If IIf(Me.txtLoteComFinId.Text > "", Val(Me.txtLoteComFinId.Text), 0) < IIf(Me.txtLoteComIniId.Text > "", Val(Me.txtLoteComIniId.Text), 0) Then
                     iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El lote final no puede ser menor al inicial", OdbConnection.TIPOMSG.Info)
                     incidencia = OdbConnection.ERRORES.ENTEROMENOR
                 Else
@@ -246,7 +246,7 @@ Partial Public Class FrmRptIng22
             If Me.txtMPFin.Text > "" Then
                 ' An empty Id counts as 0, so a filled start against an empty end Id shows the
                 ' warning when the start Id is above 0.
-                If IIf(Me.txtMPFinId.Text > "", Me.txtMPFinId.Text, 0) < IIf(Me.txtMPIniId.Text > "", Me.txtMPIniId.Text, 0) Then
+                If IIf(Me.txtMPFinId.Text > "", Val(Me.txtMPFinId.Text), 0) < IIf(Me.txtMPIniId.Text > "", Val(Me.txtMPIniId.Text), 0) Then
                     iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El producto final no puede ser menor al inicial", OdbConnection.TIPOMSG.Info)
                     incidencia = OdbConnection.ERRORES.ENTEROMENOR
                 Else
@@ -288,7 +288,7 @@ Partial Public Class FrmRptIng22
             Me.txtMPFinId.Text = stIDcodigo
             ' The check is skipped until the start raw material has a code.
             If Me.txtMPIni.Text > "" Then
-                If IIf(Me.txtMPFinId.Text > "", Me.txtMPFinId.Text, 0) < IIf(Me.txtMPIniId.Text > "", Me.txtMPIniId.Text, 0) Then
+                If IIf(Me.txtMPFinId.Text > "", Val(Me.txtMPFinId.Text), 0) < IIf(Me.txtMPIniId.Text > "", Val(Me.txtMPIniId.Text), 0) Then
                     iCLSLlenaControl.Mensaje(Me.LblInfo, Me.PicMsg, "El producto final no puede ser menor al inicial", OdbConnection.TIPOMSG.Info)
                     incidencia = OdbConnection.ERRORES.ENTEROMENOR
                 Else

@@ -32,9 +32,9 @@ Partial Public Class FrmRptIng24
     Private Sub btnRegresaUno_Click(sender As Object, e As EventArgs) Handles btnRegresaUno.Click
         If dgvDestino.RowCount > 0 Then
             dgvFuente.Rows.Add(New Object() {
-        dgvDestino.Item(1, dgvDestino.CurrentRow.Index).Value,
         dgvDestino.Item(0, dgvDestino.CurrentRow.Index).Value,
-        dgvDestino.Item(0, dgvDestino.CurrentRow.Index).Value
+        dgvDestino.Item(1, dgvDestino.CurrentRow.Index).Value,
+        dgvDestino.Item(2, dgvDestino.CurrentRow.Index).Value
        })
             dgvDestino.Rows.RemoveAt(dgvDestino.CurrentRow.Index)
         End If
@@ -43,9 +43,9 @@ Partial Public Class FrmRptIng24
     Private Sub btnRegresaTodo_Click(sender As Object, e As EventArgs) Handles btnRegresaTodo.Click
         For i = 0 To dgvDestino.RowCount - 1
             dgvFuente.Rows.Add(New Object() {
+                    dgvDestino.Item(0, i).Value,
                     dgvDestino.Item(1, i).Value,
-                    dgvDestino.Item(2, i).Value,
-                    dgvDestino.Item(0, i).Value
+                    dgvDestino.Item(2, i).Value
                     })
         Next
         ' Cleared in one step after copying so the loop indexes stay valid.

@@ -8,7 +8,7 @@ Partial Public Class FrmUti02
                 Dim sBaseOrigenNew As String = txtRuta.Text
                 pgbProceso.Maximum = 100
                 pgbProceso.Minimum = 0
-                Dim iNumReg As Integer = CInt(sTablas.Length() / 2)
+                Dim iNumReg As Integer = sTablas.GetLength(0)
                 If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                     iClsManttoTablas.operacion("DELETE FROM tblconceptostk")
                     iClsManttoTablas.operacion("DELETE FROM tblconfiguraciontk")
@@ -39,6 +39,7 @@ Partial Public Class FrmUti02
                     Dim dt As New DataTable
                     Dim da As New OleDb.OleDbDataAdapter(sTabla, ODBConnectionAdm)
                     da.Fill(dt)
+                    ODBConnectionAdm.Close()
 
 
                     pgbTablas.Maximum = 100
@@ -53,9 +54,9 @@ Partial Public Class FrmUti02
                             Select Case sTablas(i, 0)
                                 Case "procesos"
 
-                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & dt(j)(1).ToString.Trim & "','" & dt(j)(2).ToString.Trim & "'," &
-                                        dt(j)(3) & ",'" & dt(j)(4).ToString.Trim & "'," & dt(j)(5) & "," & dt(j)(6) & ",'" &
-                                        dt(j)(7).ToString.Trim & "'," & dt(j)(8) & ",'" & dt(j)(9).ToString.Trim & "'," & dt(j)(10) & ")"
+                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & SqlTexto(dt(j)(1).ToString.Trim) & "','" & SqlTexto(dt(j)(2).ToString.Trim) & "'," &
+                                        dt(j)(3) & ",'" & SqlTexto(dt(j)(4).ToString.Trim) & "'," & dt(j)(5) & "," & dt(j)(6) & ",'" &
+                                        SqlTexto(dt(j)(7).ToString.Trim) & "'," & dt(j)(8) & ",'" & SqlTexto(dt(j)(9).ToString.Trim) & "'," & dt(j)(10) & ")"
 
                                     iClsManttoTablas.operacion("set identity_insert procesos on " + sQuery + " set identity_insert procesos off")
 
@@ -305,9 +306,14 @@ Partial Public Class FrmUti02
                 MsgBox("No ha seleccionado la empresa a importar", vbExclamation)
             End If
         Catch ex As Exception
+            If ODBConnectionAdm IsNot Nothing Then ODBConnectionAdm.Close()
             System.Windows.Forms.MessageBox.Show(ex.Message & sTablas(i, 2))
         End Try
 
     End Sub
+
+    Private Function SqlTexto(ByVal sValor As String) As String
+        Return sValor.Replace("'", "''")
+    End Function
 
 End Class

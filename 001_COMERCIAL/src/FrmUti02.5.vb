@@ -33,12 +33,25 @@ Partial Public Class FrmUti02
     End Sub
 
     ''' <summary>
-    ''' Does not copy the boxes, so any ticks changed since opening are not kept in bOpcChk.
+    ''' Does not copy the boxes: it sets them back from bOpcChk, so any ticks changed since
+    ''' opening are dropped.
     ''' </summary>
     Private Sub tsbCancelarObserv_Click(sender As Object, e As EventArgs) Handles tsbCancelarObserv.Click
+        restaurarOpc()
         pnlMenu.Enabled = True
         pnlBuscaProd.Enabled = True
         pnlConfig.Visible = False
+    End Sub
+
+    Private Sub restaurarOpc()
+        Try
+            For i As Integer = 1 To 30
+                Dim c() As Control = Me.Controls.Find("chk" & i.ToString("00"), True)
+                If c.Length > 0 Then CType(c(0), CheckBox).Checked = (bOpcChk(i) <> 0)
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub tstSalir_Click(sender As Object, e As EventArgs) Handles tstSalir.Click

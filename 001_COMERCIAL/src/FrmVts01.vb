@@ -63,8 +63,11 @@ Partial Public Class FrmVts01
                 ' there first. It must be pointed back to the company path before any later query
                 ' runs.
                 CreaConnection(nombreEmpresa, sTipoSistema)
-                claveUser = IClsDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" + FrmPrincipal.Susuario, "S")
-                CreaConnection(rutaEmpresa, sTipoSistema)
+                Try
+                    claveUser = IClsDevuelveDts.DevuelveValor("clave", "tbl00001tk", "where iduser=" + FrmPrincipal.Susuario, "S")
+                Finally
+                    CreaConnection(rutaEmpresa, sTipoSistema)
+                End Try
 
                 CmbMotivo.DataSource = IClsDevuelveDts.DevuelveDTS("Ident,Descrip", "tblconceptostk", "WHERE clave = 'V' AND Ctipodoc = 40", TIpoConsulta.Consulta).Tables(0)
                 IClsConfiguraControl.InicializaForm(Me, "Liberación de Pedido Ventas")
@@ -99,6 +102,10 @@ Partial Public Class FrmVts01
             IClsLlenaControl.BloqueaControl(Me, CBool(TipoConsulta.Consulta))
             ' Once loading is done, GotFocus may clear the status message.
             bandera = NO
+            If e.Error IsNot Nothing Then
+                MessageBox.Show(e.Error.Message)
+                Exit Sub
+            End If
             ' A folio already in the box can only be loaded now, because llenar needs dtDocumento
             ' and dtProducto.
             If TxtNoPedido.Text <> "" Then

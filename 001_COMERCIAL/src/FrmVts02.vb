@@ -57,7 +57,8 @@ Public Class FrmVts02
             ' bound in RunWorkerCompleted on the UI thread.
             bsDatos.DataSource = dtsEncabezado.Tables(0)
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            ' The error is reported by RunWorkerCompleted on the UI thread.
+            Throw
         End Try
     End Sub
 
@@ -214,6 +215,11 @@ Public Class FrmVts02
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
+            If e.Error IsNot Nothing Then
+                MessageBox.Show(e.Error.Message)
+                ICLSLlenaControl.BloqueaControl(Me, False)
+                Return
+            End If
             dgvCerrarPedido.DataSource = bsDatos
             dgvCerrarPedido.Columns("ciddocum01").Visible = False
             dgvCerrarPedido.Columns("cfolio").Visible = False
@@ -254,7 +260,11 @@ Public Class FrmVts02
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
-        CerrarPedido()
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+        Else
+            CerrarPedido()
+        End If
         ' The password is cleared after every closure attempt, so each closure needs it entered
         ' again.
         mskAcceso.Text = ""

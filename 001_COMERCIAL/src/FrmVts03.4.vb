@@ -144,7 +144,7 @@ Partial Public Class FrmVts03
         Try
             Dim strFolioVenta As String = ""
 
-            strFolioVenta = Trim(dgvPedidos.SelectedCells(dgvPedidos.Columns("folioP").Index).Value)
+            strFolioVenta = Trim(dgvPedidos.SelectedCells(0).OwningRow.Cells("folioP").Value)
 
             Dim dttConsulta = (From c In dttTodosDatos Where (c.Field(Of Object)("CFOLIO") = strFolioVenta) Order By c.Field(Of Object)("CIDMOVIM01") _
                               Select folioD = c.Field(Of Object)("CFOLIO"), codigoD = c.Field(Of String)("CCODIGOP01"), nombreD = c.Field(Of String)("CNOMBREP01"), _

@@ -209,9 +209,9 @@ Partial Public Class FrmVts03
             Centavo = ""
 
             If longPesos.Length = 1 Then
+                Centavo = IIf(intPos = 0, "0", "00") + longPesos
+            ElseIf longPesos.Length = 2 Then
                 Centavo = "0" + longPesos
-            ElseIf longPesos.Length = 2 And longPesos = 0 Then
-                Centavo = "00" + longPesos
             Else
                 Centavo = longPesos
             End If
@@ -287,8 +287,8 @@ Partial Public Class FrmVts03
     End Sub
 
     Private Sub BackgroundWorker3_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
-        Call VerificarPSurtir()
-        Call CargarEntregasP()
+        Me.Invoke(New MethodInvoker(AddressOf VerificarPSurtir))
+        Me.Invoke(New MethodInvoker(AddressOf CargarEntregasP))
     End Sub
 
 

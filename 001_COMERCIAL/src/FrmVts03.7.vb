@@ -93,6 +93,7 @@ Partial Public Class FrmVts03
     End Sub
 
     Private Sub dgvEntregasP_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvEntregasP.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf ValidarKeypress
         AddHandler e.Control.KeyPress, AddressOf ValidarKeypress
     End Sub
     Private Sub ValidarKeypress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
@@ -138,7 +139,7 @@ Partial Public Class FrmVts03
 
         If nuevaFecha > fechaOriginal Then
             dgvEntregasP(columna, fila).Value = fechaOriginal
-            If columna = 3 Then
+            If columna = 15 Then
                 dgvEntregasP("fechar", fila).Value = fechaOriginal
             End If
 
@@ -160,7 +161,7 @@ Partial Public Class FrmVts03
             If nuevaFecha > fechaOriginal Then
                 dgvEntregasP(columna, fila).Value = fechaOriginal
 
-                If columna = 0 Then
+                If columna = 15 Then
                     dgvEntregasP("fechar", fila).Value = fechaOriginal
                 End If
 

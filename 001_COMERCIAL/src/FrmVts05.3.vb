@@ -159,13 +159,14 @@ Partial Public Class FrmVts05
             tecla = "6" Or tecla = "7" Or tecla = "8" Or tecla = "9" Or tecla = "0" Or tecla = "." Or tecla = "-" Then
             ''Status de tecla facil de asignar
             ''Me cuido de ponerle el maximo de limite
+            If Not IsNumeric(txtDescuento.Text & tecla) Then Exit Sub
             valor = txtDescuento.Text & tecla
 
             If valor >= CERO And valor <= 1001 Then
                 ajuste = valor / 100
                 txtPrecioProd.Text = ajuste * CDbl(txtPrecioL.Text)
-                ' Example: "2" then "0" gives 20; on a 250 list price this shows 250 - 50 = 200.
-                txtPrecioProd.Text = FormatNumber(CDbl(txtPrecioL.Text) - CDbl(txtPrecioProd.Text), decim)
+                ' Example: "2" then "0" gives 20; on a 250 list price this shows 50.
+                txtPrecioProd.Text = FormatNumber(txtPrecioProd.Text, decim)
             End If
         End If
     End Sub
@@ -210,12 +211,12 @@ Partial Public Class FrmVts05
             Reg = ValVerdadero
         End If
 
-        If CDbl(txtPrecioL.Text) = 0 Then
+        If Not IsNumeric(txtPrecioL.Text) OrElse CDbl(txtPrecioL.Text) = 0 Then
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El precio del producto de AminPAQ no puede ser 0", 1)
             Reg = gValor2
         End If
 
-        If CDbl(txtDescuento.Text) = 0 Then
+        If Not IsNumeric(txtDescuento.Text) OrElse CDbl(txtDescuento.Text) = 0 Then
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El % de ajuste no puede ser igual a 0", CDgGreen)
             Reg = ValVerdadero
         End If

@@ -197,6 +197,8 @@ Partial Public Class FrmVts05
             ' An exception stops the loop at the failing statement. Statements already sent are
             ' not reverted by this method.
             MessageBox.Show(ex.Message)
+            Call ICLSLlenaControl.BloqueaControl(Me, False)
+            Call ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ex.Message, 2)
         End Try
 
     End Sub

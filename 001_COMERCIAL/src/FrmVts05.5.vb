@@ -9,12 +9,13 @@ Partial Public Class FrmVts05
                 ' cell, does not make SelectionChanged refill the fields; it is switched back on
                 ' after the reset.
                 datCargados = 0
-                dgvListaClien.Rows.RemoveAt(dgvListaClien.CurrentCell.RowIndex)
-                ' Only rows still in the Added state are processed; each sends a DELETE to
-                ' LISTA_v2 matching that row's client id and product id.
+                CType(dgvListaClien.CurrentRow.DataBoundItem, DataRowView).Delete()
+                ' Only rows in the Deleted state (a saved row removed above; an unsaved one leaves
+                ' the table) are processed; each is restored to read its ids, sends a DELETE to
+                ' LISTA_v2 matching that row's client id and product id, and is deleted again.
                 For Each r As DataRow In dttClienteLista.Rows
 
-                    If r.RowState = DataRowState.Added Then
+                    If r.RowState = DataRowState.Deleted Then
 
 
                         r.RejectChanges()

@@ -25,7 +25,7 @@ Partial Public Class FrmVts07
 
                 End If
 
-                If ultFolio = True Then
+                If ultFolio = 1 Then
                     If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
                         txtserie.Text = IClsDevuelveDts.DevuelveValor("Cseriepo01", "mgw10006", "WHERE Cidconce01=" & cmbTipo.SelectedValue, "S").Trim
 

@@ -85,12 +85,13 @@ Partial Public Class FrmVts07
                                 Dim dtsLote As DataTable
                                 dtsLote = IClsDevuelveDts.DevuelveDTS("Cidprodu01,lote,Cantidad,Cidalmacen,Movorigen", "Mov_embarque", "WHERE Movfinal=" & numpedido.Rows(x)(0), 11).Tables(0)
                             If dtsLote.Rows.Count > 0 Then
-                                Dim cidprodsql As String = dtsLote.Rows(0)(0)
-                                    Dim loteinsql As String = dtsLote.Rows(0)(1)
-                                    Dim Cidalmacen As String = dtsLote.Rows(0)(3)
+                                For y As Integer = 0 To dtsLote.Rows.Count - 1
+                                Dim cidprodsql As String = dtsLote.Rows(y)(0)
+                                    Dim loteinsql As String = dtsLote.Rows(y)(1)
+                                    Dim Cidalmacen As String = dtsLote.Rows(y)(3)
                                 Dim t As String = IClsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & cidprodsql & " and Lote='" & loteinsql & "' and Cidalmacen=" & Cidalmacen, "S")
                                 If t <> "NULL" Then
-                                    Dim cantifinal As Double = CDbl(t) + CDbl(dtsLote.Rows(0)(2))
+                                    Dim cantifinal As Double = CDbl(t) + CDbl(dtsLote.Rows(y)(2))
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                         IClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & cantifinal & ",Ufentrada=" & mifechs.ToString("{^yyyy/MM/dd}") & "WHERE Cidprodu01=" & cidprodsql & " and Lote='" & loteinsql & "' and Cidalmacen=" & Cidalmacen)
                                     Else
@@ -98,9 +99,9 @@ Partial Public Class FrmVts07
                                     End If
                                 Else
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                        IClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) value (" & cidprodsql & "," & dtsLote.Rows(0)("Cantidad") & ",'" & loteinsql & "'," & mifechs.ToString("{^yyyy/MM/dd}") & "," & mifechs.ToString("{^yyyy/MM/dd}") & "," & mifechs.ToString("{^yyyy/MM/dd}") & ",0,0," & Cidalmacen & ",0)")
+                                        IClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) VALUES (" & cidprodsql & "," & dtsLote.Rows(y)("Cantidad") & ",'" & loteinsql & "'," & mifechs.ToString("{^yyyy/MM/dd}") & "," & mifechs.ToString("{^yyyy/MM/dd}") & "," & mifechs.ToString("{^yyyy/MM/dd}") & ",0,0," & Cidalmacen & ",0)")
                                     Else
-                                        IClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) value (" & cidprodsql & "," & dtsLote.Rows(0)("Cantidad") & ",'" & loteinsql & "','" & mifechs.ToString("yyyyMMdd") & "','" & mifechs.ToString("yyyyMMdd") & "','" & mifechs.ToString("yyyyMMdd") & "',0,0," & Cidalmacen & ",0)")
+                                        IClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) VALUES (" & cidprodsql & "," & dtsLote.Rows(y)("Cantidad") & ",'" & loteinsql & "','" & mifechs.ToString("yyyyMMdd") & "','" & mifechs.ToString("yyyyMMdd") & "','" & mifechs.ToString("yyyyMMdd") & "',0,0," & Cidalmacen & ",0)")
                                     End If
 
                                 End If
@@ -109,32 +110,33 @@ Partial Public Class FrmVts07
                                 Dim docuorigenstr As Long
                                 Dim canridadenped As Double
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                    cantidadenmov = IClsDevuelveDts.DevuelveValor("Cunidade03", "Mgw10010", "WHERE Cidmovim01=" & dtsLote.Rows(0)(4), "S")
-                                    docuorigenstr = IClsDevuelveDts.DevuelveValor("Ciddocum01", "Mgw10010", "WHERE Cidmovim01=" & dtsLote.Rows(0)(4), "S")
+                                    cantidadenmov = IClsDevuelveDts.DevuelveValor("Cunidade03", "Mgw10010", "WHERE Cidmovim01=" & dtsLote.Rows(y)(4), "S")
+                                    docuorigenstr = IClsDevuelveDts.DevuelveValor("Ciddocum01", "Mgw10010", "WHERE Cidmovim01=" & dtsLote.Rows(y)(4), "S")
                                     canridadenped = IClsDevuelveDts.DevuelveValor("Cunidade01", "Mgw10008", "WHERE Ciddocum01=" & docuorigenstr, "S")
 
                                 Else
-                                    cantidadenmov = IClsDevuelveDts.DevuelveValor("CUNIDADESPENDIENTES", "admMovimientos", "WHERE CIDMOVIMIENTO=" & dtsLote.Rows(0)(4), "S")
+                                    cantidadenmov = IClsDevuelveDts.DevuelveValor("CUNIDADESPENDIENTES", "admMovimientos", "WHERE CIDMOVIMIENTO=" & dtsLote.Rows(y)(4), "S")
 
-                                    docuorigenstr = IClsDevuelveDts.DevuelveValor("CIDDOCUMENTO", "admMovimientos", "WHERE CIDMOVIMIENTO=" & dtsLote.Rows(0)(4), "S")
+                                    docuorigenstr = IClsDevuelveDts.DevuelveValor("CIDDOCUMENTO", "admMovimientos", "WHERE CIDMOVIMIENTO=" & dtsLote.Rows(y)(4), "S")
                                     canridadenped = IClsDevuelveDts.DevuelveValor("CUNIDADESPENDIENTES", "admDocumentos", "WHERE CIDDOCUMENTO=" & docuorigenstr, "S")
 
                                 End If
 
-                                cantidadenmov = cantidadenmov + dtsLote.Rows(0)("Cantidad")
-                                canridadenped = canridadenped + dtsLote.Rows(0)("Cantidad")
+                                cantidadenmov = cantidadenmov + dtsLote.Rows(y)("Cantidad")
+                                canridadenped = canridadenped + dtsLote.Rows(y)("Cantidad")
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                        IClsManttoTablas.operacion("UPDATE Mgw10010 SET Cunidade03=" & cantidadenmov & " WHERE  Cidmovim01=" & dtsLote.Rows(0)(4))
+                                        IClsManttoTablas.operacion("UPDATE Mgw10010 SET Cunidade03=" & cantidadenmov & " WHERE  Cidmovim01=" & dtsLote.Rows(y)(4))
                                         IClsManttoTablas.operacion("UPDATE Mgw10008 SET Cunidade01=" & canridadenped & " WHERE  Ciddocum01=" & docuorigenstr)
 
-                                        IClsManttoTablas.operacion("UPDATE Mgw10010 SET Cidmovto02=0 WHERE Cidmovim01=" & dtsLote.Rows(0)(4))
+                                        IClsManttoTablas.operacion("UPDATE Mgw10010 SET Cidmovto02=0 WHERE Cidmovim01=" & dtsLote.Rows(y)(4))
                                     Else
-                                        IClsManttoTablas.operacion("UPDATE admMovimientos SET CUNIDADESPENDIENTES=" & cantidadenmov & " WHERE  CIDMOVIMIENTO=" & dtsLote.Rows(0)(4))
+                                        IClsManttoTablas.operacion("UPDATE admMovimientos SET CUNIDADESPENDIENTES=" & cantidadenmov & " WHERE  CIDMOVIMIENTO=" & dtsLote.Rows(y)(4))
                                         IClsManttoTablas.operacion("UPDATE admDocumentos SET CUNIDADESPENDIENTES=" & canridadenped & " WHERE  CIDDOCUMENTO=" & docuorigenstr)
-                                        IClsManttoTablas.operacion("UPDATE admMovimientos SET CIDMOVTOORIGEN=0 WHERE CIDMOVIMIENTO=" & dtsLote.Rows(0)(4))
+                                        IClsManttoTablas.operacion("UPDATE admMovimientos SET CIDMOVTOORIGEN=0 WHERE CIDMOVIMIENTO=" & dtsLote.Rows(y)(4))
 
 
                                     End If
+                                Next
                                 IClsManttoTablas.operacion("UPDATE mov_embarque SET Movfinal=0 WHERE Movfinal=" & numpedido.Rows(x)(0))
                                     End If
                             Next

@@ -14,7 +14,7 @@ Partial Public Class FrmVts07
             Dim fecha1 As Date
             Dim moneda1 As String
             Dim agente1 As String
-            ' The SDK is opened before any lookup and closed at the end of the try block.
+            ' The SDK is opened before any lookup and closed at the end of the Try or in the Catch.
             IClsFuncionesSDK.iniciaSDK()
             ' An empty cadena means no shipment is loaded, and the user only gets the "nothing to
             ' show" message.
@@ -93,6 +93,7 @@ Partial Public Class FrmVts07
                                                 dtCliente(ind)("Ctelefono4").ToString().Trim(), dtCliente(ind)("Cemail").ToString().Trim(), dtCliente(ind)("Cdirecci01").ToString().Trim(), dtCliente(ind)("Cciudad").ToString().Trim(), dtCliente(ind)("Cestado").ToString().Trim(),
                                                 dtCliente(ind)("Cpais").ToString().Trim(), IClsFuncionesSDK.slIdDocumento, "1", dtCliente(ind)("Cmunicipio").ToString().Trim())
                             End If
+                        End If
 
 
                             ' Each grid row is matched by index to the movement the SDK created at
@@ -159,7 +160,6 @@ Partial Public Class FrmVts07
                                 IClsManttoTablas.operacion("UPDATE admDocumentos SET  Cimpreso=1 WHERE  CIDDOCUMENTO=" & IClsFuncionesSDK.slIdDocumento)
                             End If
                             MsgBox("El registro se grabo correctamente", MsgBoxStyle.ApplicationModal)
-                        End If
                     End If
                 Else
                     If OdbConnection.tipoMovimiento = "Facturas" Then
@@ -178,6 +178,7 @@ Partial Public Class FrmVts07
             End If
             IClsFuncionesSDK.terminaSDK()
         Catch ex As Exception
+            IClsFuncionesSDK.terminaSDK()
             MessageBox.Show(ex.Message)
         End Try
 

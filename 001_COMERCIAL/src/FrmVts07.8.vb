@@ -50,9 +50,10 @@ Partial Public Class FrmVts07
             txt1.Text = FrmGen002_Busquedas.Gidentificador
             Panel11.Visible = False
             Panel3.Visible = False
-            ' Setting Checked from code raises CheckedChanged but not Click, so the lblGli texts
-            ' are not refreshed here.
+            ' Setting Checked from code raises CheckedChanged but not Click, so the Click handler
+            ' is called directly to refresh the lblGli texts.
             chkGli.Checked = True
+            chkGli_Click(chkGli, System.EventArgs.Empty)
 
             If txt1.Text <> "" Then
                 Dim dt As DataTable

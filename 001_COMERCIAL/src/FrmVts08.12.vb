@@ -133,6 +133,7 @@ Partial Public Class FrmVts08
                 ' this matches only when the edited row is the last filled row.
                 If dtsMulti.Rows.Count > 0 Then
                     Dim esta As Byte = 0
+                    Dim fila As Integer = 0
                     Dim j As Integer = DgvPedidos.CurrentRow.Index
                     Dim almacen As String = DgvPedidos.Item(Calmacen.Index, j).Value
                     Dim cantidad As String = DgvPedidos.Item(Ccantidad.Index, j).Value
@@ -140,18 +141,19 @@ Partial Public Class FrmVts08
                     For K = 0 To dtsMulti.Rows.Count - 1
                         esta = 0
                         For i = 0 To DgvPedidos.RowCount - 1
-                            If dtsMulti.Rows(K).Item("Ccodigop01") = DgvPedidos.Item(Ccodigo.Index, i).Value Then
+                            If dtsMulti.Rows(K).Item(0) = DgvPedidos.Item(Ccodigo.Index, i).Value Then
                                 esta = 1
+                                fila = i
                                 Exit For
                             End If
                         Next
 
                         If esta = 1 Then
                             'si ya existe el codigo en el grid
-                            DgvPedidos.Item(Ccantidad.Index, j + 1).Value = cantidad
+                            DgvPedidos.Item(Ccantidad.Index, fila).Value = cantidad
                         Else
                             'si el codigo en passopo no esta repetido
-                            DgvPedidos.Rows.Add(dtsMulti.Rows(K).Item("Ccodigop01"), dtsMulti.Rows(K).Item("Cprecio1"), almacen, cantidad)
+                            DgvPedidos.Rows.Add(dtsMulti.Rows(K).Item(0), dtsMulti.Rows(K).Item("Cprecio1"), almacen, cantidad)
 
                             obtenDatosRestantes(dtsMulti, j + 1, "0")
 

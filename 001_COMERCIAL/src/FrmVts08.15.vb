@@ -41,13 +41,14 @@ Partial Public Class FrmVts08
                 Dim producto As String = DgvPedidos.Item(2, 0).Value
                 If producto Is Nothing Then
                     MsgBox("El pedido no cuenta con detalle")
-                    tsbGuardar.Enabled = False
+                    tsbGuardar.Enabled = True
                     Exit Sub
                 Else
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 4)
                 End If
             Else
                 ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "El pedido no cuenta con detalle", 3)
+                tsbGuardar.Enabled = True
                 Exit Sub
             End If
             If idPedido = 0 Then
@@ -131,8 +132,11 @@ Partial Public Class FrmVts08
 
                     ivaProd()
                     iClsFuncionesSDK.iniciaSDK()
-                    gravarMov(txtFolio.Text)
-                    iClsFuncionesSDK.terminaSDK()
+                    Try
+                        gravarMov(txtFolio.Text)
+                    Finally
+                        iClsFuncionesSDK.terminaSDK()
+                    End Try
 
                     Dim SiEmbarque As Byte
                     SiEmbarque = 0
@@ -160,12 +164,12 @@ Partial Public Class FrmVts08
 
             For Each item In lstFrmDocto
                 Dim pdat2() As String
-                pdat2 = item.Split(",")
+                pdat2 = item.Split(":")
 
-                If IClsDevuelveDts.DevuelveValor("cantidad", "tblFormulaDocto", "where folio=" & CLng(txtFolio.Text) & " and partida=" & pdat2(0) & " and tipo='P' and serie='" & Txtserie.Text.Replace("'", "''") & "' and codigo='" & pdat2(2).Replace("'", "''") & "'", "I") = 0 Then
-                    IClsManttoTablas.operacion("INSERT INTO tblFormulaDocto(folio,partida,tipo,serie,formula,idprodu,cantidad,codigo) values (" & CLng(txtFolio.Text) & "," & pdat2(0) & ",'P','" & Txtserie.Text.Replace("'", "''") & "','" & pdat2(0).Replace("'", "''") & ":" & pdat2(1).Replace("'", "''") & "'," & pdat2(4) & "," & pdat2(6) & ",'" & pdat2(7).Replace("'", "''") & "')")
+                If IClsDevuelveDts.DevuelveValor("cantidad", "tblFormulaDocto", "where folio=" & CLng(txtFolio.Text) & " and partida=" & pdat2(3) & " and tipo='P' and serie='" & Txtserie.Text.Replace("'", "''") & "' and codigo='" & pdat2(5).Replace("'", "''") & "'", "I") = 0 Then
+                    IClsManttoTablas.operacion("INSERT INTO tblFormulaDocto(folio,partida,tipo,serie,formula,idprodu,cantidad,codigo) values (" & CLng(txtFolio.Text) & "," & pdat2(3) & ",'P','" & Txtserie.Text.Replace("'", "''") & "','" & pdat2(0).Replace("'", "''") & ":" & pdat2(1).Replace("'", "''") & "'," & pdat2(2) & "," & pdat2(4) & ",'" & pdat2(5).Replace("'", "''") & "')")
                 Else
-                    IClsManttoTablas.operacion("UPDATE tblFormulaDocto set formula='" & pdat2(1).Replace("'", "''") & ":" & pdat2(3).Replace("'", "''") & "',cantidad=" & pdat2(6) & " WHERE folio=" & CLng(txtFolio.Text) & " and partida=" & pdat2(0) & " and tipo='P' and serie='" & Txtserie.Text.Replace("'", "''") & "' and codigo='" & pdat2(2).Replace("'", "''") & "'")
+                    IClsManttoTablas.operacion("UPDATE tblFormulaDocto set formula='" & pdat2(0).Replace("'", "''") & ":" & pdat2(1).Replace("'", "''") & "',cantidad=" & pdat2(4) & " WHERE folio=" & CLng(txtFolio.Text) & " and partida=" & pdat2(3) & " and tipo='P' and serie='" & Txtserie.Text.Replace("'", "''") & "' and codigo='" & pdat2(5).Replace("'", "''") & "'")
                 End If
             Next
 

@@ -13,7 +13,7 @@ Partial Public Class FrmVts08
             If DgvPedidos.Item(Ccodigo.Index, J).Value <> "" Then
 
                 Dim porcenta As String = DgvPedidos.Item(CporcenIva.Index, J).Value
-                Dim codigo As String = DgvPedidos.Item(Ccodigo.Index, J).Value
+                Dim codigo As String = Replace(DgvPedidos.Item(Ccodigo.Index, J).Value, "'", "''")
 
                 porcenta = Mid(porcenta, 1, porcenta.IndexOf("%"))
 
@@ -32,19 +32,21 @@ Partial Public Class FrmVts08
         Dim utf8 As New UTF8Encoding
         Dim iIdDocto As Integer
         Dim ierror As Integer
+        Dim hayError As Boolean
 
         If sTipoSistema = "AdminPAQ" Then
-            iIdDocto = IClsDevuelveDts.DevuelveValor("Ciddocum01", "Mgw10008", "WHERE ciddocum02=2 and Cfolio=" & txtFolio.Text & " and cseriedo01='" & sSerie & "'", "S")
+            iIdDocto = IClsDevuelveDts.DevuelveValor("Ciddocum01", "Mgw10008", "WHERE ciddocum02=2 and Cfolio=" & CInt(txtFolio.Text) & " and cseriedo01='" & sSerie & "'", "S")
         Else
-            iIdDocto = IClsDevuelveDts.DevuelveValor("CIDDOCUMENTO ", "admDocumentos", "WHERE CIDDOCUMENTODE =2 and Cfolio=" & txtFolio.Text & " and CSERIEDOCUMENTO='" & sSerie & "'", "S")
+            iIdDocto = IClsDevuelveDts.DevuelveValor("CIDDOCUMENTO ", "admDocumentos", "WHERE CIDDOCUMENTODE =2 and Cfolio=" & CInt(txtFolio.Text) & " and CSERIEDOCUMENTO='" & sSerie & "'", "S")
         End If
+        Try
         If sTipoSistema = "AdminPAQ" Then
             IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=0")
 
-            IClsManttoTablas.operacion("UPDATE MGW10008 set cidagente=" & IClsDevuelveDts.DevuelveValor("cidagente", "Mgw10001", "where ccodigoa01='" & txtCodAgente.Text & "'", "I") & " WHERE Ciddocum01=" & iIdDocto)
+            IClsManttoTablas.operacion("UPDATE MGW10008 set cidagente=" & IClsDevuelveDts.DevuelveValor("cidagente", "Mgw10001", "where ccodigoa01='" & Replace(txtCodAgente.Text, "'", "''") & "'", "I") & " WHERE Ciddocum01=" & iIdDocto)
         Else
             IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=0")
-            IClsManttoTablas.operacion("UPDATE admDocumentos set cidagente=" & IClsDevuelveDts.DevuelveValor("cidagente", "admAgentes", "where CCODIGOAGENTE='" & txtCodAgente.Text & "'", "I") & " WHERE CIDDOCUMENTO=" & iIdDocto)
+            IClsManttoTablas.operacion("UPDATE admDocumentos set cidagente=" & IClsDevuelveDts.DevuelveValor("cidagente", "admAgentes", "where CCODIGOAGENTE='" & Replace(txtCodAgente.Text, "'", "''") & "'", "I") & " WHERE CIDDOCUMENTO=" & iIdDocto)
         End If
         Dim iIdMovto As String
         Dim Movadmon As Boolean
@@ -70,6 +72,7 @@ Partial Public Class FrmVts08
 
                     If ierror <> 0 Then
                         MensajeError(ierror)
+                        hayError = True
                     End If
 
                     If SDK_ADMW.fBuscarIdMovimiento(IdMovto) = 0 Then
@@ -84,11 +87,13 @@ Partial Public Class FrmVts08
 
                         If ierror <> 0 Then
                             MensajeError(ierror)
+                            hayError = True
                         End If
 
                         ierror = SDK_ADMW.fSetDatoMovimiento("Cprecio", CDbl(DgvPedidos.Item(Cprecio.Index, J).Value.ToString.Trim))
                         If ierror <> 0 Then
                             MensajeError(ierror)
+                            hayError = True
                         End If
 
                         If sTipoSistema = "AdminPAQ" Then
@@ -99,6 +104,7 @@ Partial Public Class FrmVts08
 
                         If ierror <> 0 Then
                             MensajeError(ierror)
+                            hayError = True
                         End If
 
                         If sTipoSistema = "AdminPAQ" Then
@@ -109,6 +115,7 @@ Partial Public Class FrmVts08
 
                         If ierror <> 0 Then
                             MensajeError(ierror)
+                            hayError = True
                         End If
 
                         Dim porcenta As String = DgvPedidos.Item(CporcenIva.Index, J).Value
@@ -121,9 +128,14 @@ Partial Public Class FrmVts08
 
                         If ierror <> 0 Then
                             MensajeError(ierror)
+                            hayError = True
                         End If
 
-                        SDK_ADMW.fGuardaMovimiento()
+                        ierror = SDK_ADMW.fGuardaMovimiento()
+                        If ierror <> 0 Then
+                            MensajeError(ierror)
+                            Exit For
+                        End If
 
                         Dim observaUpdate As String = DgvPedidos.Item(Cobserv.Index, J).Value
 
@@ -148,7 +160,7 @@ Partial Public Class FrmVts08
                 End If
             End If
         Next
-        If ierror = 0 Then
+        If ierror = 0 AndAlso Not hayError Then
             Dim doc As String = "2"
             Dim ser As String = Txtserie.Text
             LlaveDocto.aCodConcepto = New Byte(4) {}
@@ -180,15 +192,17 @@ Partial Public Class FrmVts08
 
             End If
             If sTipoSistema = "AdminPAQ" Then
-                IClsManttoTablas.operacion("UPDATE Mgw10008 SET Creferen01='" & txtRef.Text & "',Ctextoex01='" & txtExt1.Text & "',Ctextoex02='" & txtExt2.Text & "',Cobserva01=" & observUpdate & ",Ctextoex03='" & txtExt3.Text & "',CIMPORTE01=" & txtImp1.Text & ",CIMPORTE02=" & Importe02 & ",CIMPORTE03=" & txtImp3.Text & ",CIMPUESTO1=" & CDbl(txtIva.Text) & ",CTOTAL=" & CDbl(txtTotal.Text) & ",CPENDIENTE=" & CDbl(txtTotal.Text) & ",Cfechave01={^" & FechaVen.ToString("yyyy/MM/dd") & "},Cfechaen01={^" & Fecha.ToString("yyyy/MM/dd") & "},cseriedo01='" & Txtserie.Text & "' WHERE Ciddocum01=" & iIdDocto)
+                IClsManttoTablas.operacion("UPDATE Mgw10008 SET Creferen01='" & Replace(txtRef.Text, "'", "''") & "',Ctextoex01='" & Replace(txtExt1.Text, "'", "''") & "',Ctextoex02='" & Replace(txtExt2.Text, "'", "''") & "',Cobserva01=" & observUpdate & ",Ctextoex03='" & Replace(txtExt3.Text, "'", "''") & "',CIMPORTE01=" & txtImp1.Text & ",CIMPORTE02=" & Importe02 & ",CIMPORTE03=" & txtImp3.Text & ",CIMPUESTO1=" & CDbl(txtIva.Text) & ",CTOTAL=" & CDbl(txtTotal.Text) & ",CPENDIENTE=" & CDbl(txtTotal.Text) & ",Cfechave01={^" & FechaVen.ToString("yyyy/MM/dd") & "},Cfechaen01={^" & Fecha.ToString("yyyy/MM/dd") & "},cseriedo01='" & Txtserie.Text & "' WHERE Ciddocum01=" & iIdDocto)
             Else
-                IClsManttoTablas.operacion("UPDATE admDocumentos SET CREFERENCIA='" & txtRef.Text & "',CTEXTOEXTRA1='" & txtExt1.Text & "',CTEXTOEXTRA2='" & txtExt2.Text & "',COBSERVACIONES=" & observUpdate & ",CTEXTOEXTRA3='" & txtExt3.Text & "',CIMPORTEEXTRA1=" & txtImp1.Text & ",CIMPORTEEXTRA2=" & Importe02 & ",CIMPORTEEXTRA3=" & txtImp3.Text & ",Cimpuesto1=" & CDbl(txtIva.Text) & ",Ctotal=" & CDbl(txtTotal.Text) & ",Cpendiente=" & CDbl(txtTotal.Text) & ",CFECHAVENCIMIENTO='" & FechaVen.ToString("yyyyMMdd") & "',CFECHAENTREGARECEPCION='" & Fecha.ToString("yyyyMMdd") & "',CSERIEDOCUMENTO='" & Txtserie.Text & "' WHERE CIDDOCUMENTO=" & iIdDocto)
+                IClsManttoTablas.operacion("UPDATE admDocumentos SET CREFERENCIA='" & Replace(txtRef.Text, "'", "''") & "',CTEXTOEXTRA1='" & Replace(txtExt1.Text, "'", "''") & "',CTEXTOEXTRA2='" & Replace(txtExt2.Text, "'", "''") & "',COBSERVACIONES=" & observUpdate & ",CTEXTOEXTRA3='" & Replace(txtExt3.Text, "'", "''") & "',CIMPORTEEXTRA1=" & txtImp1.Text & ",CIMPORTEEXTRA2=" & Importe02 & ",CIMPORTEEXTRA3=" & txtImp3.Text & ",Cimpuesto1=" & CDbl(txtIva.Text) & ",Ctotal=" & CDbl(txtTotal.Text) & ",Cpendiente=" & CDbl(txtTotal.Text) & ",CFECHAVENCIMIENTO='" & FechaVen.ToString("yyyyMMdd") & "',CFECHAENTREGARECEPCION='" & Fecha.ToString("yyyyMMdd") & "',CSERIEDOCUMENTO='" & Txtserie.Text & "' WHERE CIDDOCUMENTO=" & iIdDocto)
             End If
         End If
+        Finally
         If sTipoSistema = "AdminPAQ" Then
             IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & iva)
         Else
             IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & iva)
         End If
+        End Try
     End Sub
 End Class

@@ -126,11 +126,15 @@ Partial Public Class FrmVts08
                     Dim IvaPRO As Double = txtIva.Text.Trim
                     Dim DescPRO As Double = txtDesc.Text.Trim
 
+                    Dim CostoProductoPRO As Double
                     SDK_PRO.ConnectToDatabase(OdbConnection.rutaSDkPRO)
                     ' The product cost is the first row's unit cost times its quantity. The SDK
                     ' connection is opened just for this lookup and closed right after.
-                    Dim CostoProductoPRO As Double = SDK_PRO.GetProductCost(IClsDevuelveDts.DevuelveValor("ProductID", "orgProduct", "Where ProductKey = '" & Replace(Convert.ToString(DgvPedidos.Item("IdProductoPedido", 0).Value), "'", "''") & "'", "S")) * DgvPedidos.Item("cantidad", 0).Value
-                    SDK_PRO.DisconnectToDatabase()
+                    Try
+                        CostoProductoPRO = SDK_PRO.GetProductCost(IClsDevuelveDts.DevuelveValor("ProductID", "orgProduct", "Where ProductKey = '" & Replace(Convert.ToString(DgvPedidos.Item("IdProductoPedido", 0).Value), "'", "''") & "'", "S")) * DgvPedidos.Item("cantidad", 0).Value
+                    Finally
+                        SDK_PRO.DisconnectToDatabase()
+                    End Try
                     Dim DocReferencia As String = ""
 
                     ' CrearDoctoPRO succeeds with a result above 0, which is mapped to lResultado
@@ -169,6 +173,7 @@ Partial Public Class FrmVts08
                                 If tmax < TipoDocumento Then
 
                                     lResultado = GuardaMovimiento(nvo_documento, Folio, FechaDocumento, tmax)
+                                    If lResultado <> 0 Then Exit For
 
                                 Else
                                     MsgBox("Has llegado al limite permitido de partidas por documento... Solo te permite: " & TipoDocumento & " partidas")
@@ -177,15 +182,17 @@ Partial Public Class FrmVts08
                             Else
 
                                 lResultado = GuardaMovimiento(nvo_documento, Folio, FechaDocumento, tmax)
+                                If lResultado <> 0 Then Exit For
 
                             End If
 
                         End If
                     Next
 
-                    ' Only the result of the last saved line reaches this check. Extra fields,
-                    ' addresses and the success message run only when that line returned 39.
-                    If lResultado = 39 Then
+                    ' The loop stops at the first line not returning 0, so a failed line's result
+                    ' reaches this check. Extra fields, addresses and the success message run only
+                    ' when every line returned 0.
+                    If lResultado = 0 Then
 
                         ' The extra fields and addresses are written only for the two SDK back
                         ' ends. The production path goes straight to the success message.
@@ -328,15 +335,19 @@ Partial Public Class FrmVts08
 
             End If
 
-            ' This restores the default tax zeroed before creation, whatever the save result was.
-            If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                Call IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & iva)
-            ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                Call IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & iva)
-            End If
-
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            ' This restores the default tax zeroed before creation, whatever the save result was.
+            Try
+                If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                    Call IClsManttoTablas.operacion("UPDATE Mgw10000 SET Cimpuesto1=" & iva)
+                ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
+                    Call IClsManttoTablas.operacion("UPDATE admParametros SET CIMPUESTO1=" & iva)
+                End If
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End Try
 
 

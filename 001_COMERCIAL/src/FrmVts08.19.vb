@@ -143,7 +143,7 @@ Partial Public Class FrmVts08
                 Else
                     Dim sfecha2 As String = dtmfecha.ToString("yyyyMMdd")
                     With IClsManttoTablas
-                        .operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & lFolio & "," & lMovto & ",'" & dtmfecha.ToString("yyyy/MM/dd") & "',0,'" & fecha.ToString("yyyy/MM/dd") & "',0,0)")
+                        .operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & lFolio & "," & lMovto & ",'" & sfecha2 & "',0,'" & fecha.ToString("yyyyMMdd") & "',0,0)")
                     End With
                 End If
 

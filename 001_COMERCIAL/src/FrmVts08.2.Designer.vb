@@ -629,7 +629,7 @@ Partial Class FrmVts08
         'txtTotal
         '
         Me.txtTotal.BackColor = System.Drawing.SystemColors.Control
-        Me.txtTotal.Enabled = True
+        Me.txtTotal.Enabled = False
         Me.txtTotal.Location = New System.Drawing.Point(277, 7)
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(133, 13)
@@ -705,7 +705,7 @@ Partial Class FrmVts08
         '
         Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
-        Me.TabControl1.Location = New System.Drawing.Point(501, 40)
+        Me.TabControl1.Location = New System.Drawing.Point(3, 40)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.SelectedIndex = 0
         Me.TabControl1.Size = New System.Drawing.Size(462, 90)

@@ -82,7 +82,7 @@ Partial Public Class FrmVts08
             ' Keeps characters 2 through Length-4, dropping the first character and the last four.
             sCadena = Mid(sCadena, 2, sCadena.Length - 5)
         End If
-        Dim sCod1 As String = Nothing, sCod As String = Nothing
+        Dim sCod1 As String = Nothing, sCod As String = ""
 
         ' Cuts the text into 50-character pieces, each followed by '+'. For example, 120
         ' characters become pieces of 50, 50 and 20.

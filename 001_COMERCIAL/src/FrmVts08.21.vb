@@ -25,7 +25,7 @@ Partial Public Class FrmVts08
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 campos = "Cnombrec01,Cnumeroe01,Ccolonia,Cmunicipio,Cestado,Cciudad,Cpais,Ccodigop01,Ctelefono1,Ctelefono2,Ctelefono3,Ctelefono4,Cemail,Cdirecci01,Cnumeroi01,Ciddirec01"
             Else
-                campos = "CNOMBRECALLE,CNUMEROEXTERIOR,CCOLONIA,CMUNICIPIO,CESTADO,Cciudad,Cpais,CCODIGOPOSTAL,Ctelefono1,Ctelefono2,Ctelefono3,Ctelefono4,Cemail,CDIRECCIONWEB,CNUMEROINTERIOR,CIDDIRECCION"
+                campos = "CNOMBRECALLE as Cnombrec01,CNUMEROEXTERIOR as Cnumeroe01,CCOLONIA as Ccolonia,CMUNICIPIO as Cmunicipio,CESTADO as Cestado,Cciudad,Cpais,CCODIGOPOSTAL as Ccodigop01,Ctelefono1,Ctelefono2,Ctelefono3,Ctelefono4,Cemail,CDIRECCIONWEB as Cdirecci01,CNUMEROINTERIOR as Cnumeroi01,CIDDIRECCION as Ciddirec01"
             End If
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -138,7 +138,7 @@ Partial Public Class FrmVts08
                 ' 'Dir.Fiscal'. Only the first match is loaded.
                 condicion = "WHERE cidcatal01 = " & idCliente & " AND Ctipodir01=0 AND Ctipocat01=1"
             Else
-                campos = "CNOMBRECALLE,CNUMEROEXTERIOR,CCOLONIA,CMUNICIPIO,CESTADO,Cciudad,Cpais,CCODIGOPOSTAL,Ctelefono1,Ctelefono2,Ctelefono3,Ctelefono4,Cemail,CDIRECCIONWEB,CNUMEROINTERIOR,CIDDIRECCION as Ciddirec01"
+                campos = "CNOMBRECALLE as Cnombrec01,CNUMEROEXTERIOR as Cnumeroe01,CCOLONIA as Ccolonia,CMUNICIPIO as Cmunicipio,CESTADO as Cestado,Cciudad,Cpais,CCODIGOPOSTAL as Ccodigop01,Ctelefono1,Ctelefono2,Ctelefono3,Ctelefono4,Cemail,CDIRECCIONWEB as Cdirecci01,CNUMEROINTERIOR as Cnumeroi01,CIDDIRECCION as Ciddirec01"
                 tabla = "admDomicilios"
                 condicion = "WHERE CIDCATALOGO = " & idCliente & " AND CTIPODIRECCION=0 AND CTIPOCATALOGO=1"
             End If

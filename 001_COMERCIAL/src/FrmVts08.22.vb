@@ -54,7 +54,11 @@ Partial Public Class FrmVts08
         Try
             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "")
             ICLSLlenaControl.BloqueaControl(Me, True)
-            Call llenar()
+            If e.Error IsNot Nothing Then
+                MessageBox.Show(e.Error.Message)
+            Else
+                Call llenar()
+            End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -66,7 +66,7 @@ Partial Public Class FrmVts08
                 TxtDirCli.Text = TxtDirCli.Text & dtPedido.Rows(0).Item("Cpais").ToString.Trim
             End If
 
-            Dim calle As String = dtPedido.Rows(0).Item("cnumeroi01").ToString.Trim
+            Dim calle As String = dtPedido.Rows(0).Item("cnombredi01").ToString.Trim
 
             Dim noE As String = dtPedido.Rows(0).Item("cnumeroe01").ToString.Trim
 
@@ -121,11 +121,11 @@ Partial Public Class FrmVts08
             ' address fields carried on the order row are used.
             If dtReparto.Rows.Count > 0 Then
 
-                callec = dtReparto.Rows(0).Item("CNOMBRECALLE").ToString.Trim
-                noEc = dtReparto.Rows(0).Item("Cnumeroe01").ToString.Trim
-                noIc = dtReparto.Rows(0).Item("Cnumeroi01").ToString.Trim
+                callec = dtReparto.Rows(0).Item(0).ToString.Trim
+                noEc = dtReparto.Rows(0).Item(1).ToString.Trim
+                noIc = dtReparto.Rows(0).Item(2).ToString.Trim
                 colc = dtReparto.Rows(0).Item("Ccolonia").ToString.Trim
-                cpc = dtReparto.Rows(0).Item("ccodigop01").ToString.Trim
+                cpc = dtReparto.Rows(0).Item(4).ToString.Trim
                 munc = dtReparto.Rows(0).Item("Cmunicipio").ToString.Trim
                 paisc = dtReparto.Rows(0).Item("Cpais").ToString.Trim
                 ciudc = dtReparto.Rows(0).Item("Cciudad").ToString.Trim
@@ -176,7 +176,7 @@ Partial Public Class FrmVts08
             txtImp1.Text = dtPedido.Rows(0).Item("CIMPORTE01").ToString.Trim
             txtImp2.Text = dtPedido.Rows(0).Item("CIMPORTE02").ToString.Trim
             txtImp3.Text = dtPedido.Rows(0).Item("CIMPORTE03").ToString.Trim
-            Txtserie.Text = dtPedido.Rows(0).Item("CNUMEROPLAZO").ToString.Trim
+            Txtserie.Text = dtPedido.Rows(0).Item("Cseriedocumento").ToString
             idPedido = dtPedido.Rows(0).Item("CIDDOCUMENTO").ToString.Trim
             ' Amounts are shown with decPrecio decimals, while unit quantities use
             ' iDecimalesUnidades.
@@ -295,7 +295,7 @@ Partial Public Class FrmVts08
                     DgvPedidos.Item(Ccodigo.Index, fila).Value = dtPedido2(fila).Item("Cproducto").ToString.Trim
                     DgvPedidos.Item(Cnombre.Index, fila).Value = dtPedido2(fila).Item("cnombrep01").ToString.Trim
                     DgvPedidos.Item(Ccantidad.Index, fila).Value = FormatNumber(dtPedido2(fila).Item("ccantidad").ToString.Trim, OdbConnection.iDecimalesUnidades)
-                    DgvPedidos.Item(Cprecio.Index, fila).Value = FormatNumber(dtPedido2(fila).Item("Cprecio").ToString.Trim, OdbConnection.iDecimalesUnidades)
+                    DgvPedidos.Item(Cprecio.Index, fila).Value = FormatNumber(dtPedido2(fila).Item("Cprecio").ToString.Trim, decPrecio)
                     DgvPedidos.Item(Calmacen.Index, fila).Value = dtPedido2(fila).Item("cnombrea01").ToString.Trim
 
                     ' Stock is looked up only when the stock column is visible. Each line then
@@ -335,7 +335,7 @@ Partial Public Class FrmVts08
                         fecha = FormatDateTime(dtpFechaPed.Value.ToString.Trim, DateFormat.GeneralDate)
                         DgvPedidos.Item(Cfechaext.Index, fila).Value = fecha
                     Else
-                        DgvPedidos.Item(Cfechaext.Index, fila).Value = FormatDateTime(CDate(dtPedido2(fila).Item("cfechaagente").ToString.Trim), DateFormat.GeneralDate)
+                        DgvPedidos.Item(Cfechaext.Index, fila).Value = FormatDateTime(CDate(dtPedido2(fila).Item("cfechaextra").ToString.Trim), DateFormat.GeneralDate)
                     End If
 
                     Dim obs As String = dtPedido2(fila).Item("cauxiliar04").ToString.Trim

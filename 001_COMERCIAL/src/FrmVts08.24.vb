@@ -203,13 +203,21 @@ Partial Public Class FrmVts08
             ' Without any of them the blank resource is used. The file is read again for every
             ' grid row.
             If File.Exists(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.bmp") Then
-                row.Imagen = iClsFuncionesTK.ImageToByte(Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.bmp"))
+                Using img As Image = Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.bmp")
+                    row.Imagen = iClsFuncionesTK.ImageToByte(img)
+                End Using
             ElseIf File.Exists(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.jpg") Then
-                row.Imagen = iClsFuncionesTK.ImageToByte(Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.jpg"))
+                Using img As Image = Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.jpg")
+                    row.Imagen = iClsFuncionesTK.ImageToByte(img)
+                End Using
             ElseIf File.Exists(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.png") Then
-                row.Imagen = iClsFuncionesTK.ImageToByte(Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.png"))
+                Using img As Image = Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.png")
+                    row.Imagen = iClsFuncionesTK.ImageToByte(img)
+                End Using
             ElseIf File.Exists(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.gif") Then
-                row.Imagen = iClsFuncionesTK.ImageToByte(Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.gif"))
+                Using img As Image = Image.FromFile(FrmPrincipal.PRutaEmpresa & "\logoEmpresa.gif")
+                    row.Imagen = iClsFuncionesTK.ImageToByte(img)
+                End Using
             Else
                 row.Imagen = iClsFuncionesTK.ImageToByte(My.Resources.blanco)
             End If
@@ -234,9 +242,8 @@ Partial Public Class FrmVts08
     End Sub
 
     ''' <summary>
-    ''' Returns 1 only when the customer is over the limit. It returns 0 for customers whose
-    ''' varClienteStock is not 19, and also when any step throws, because the result is set to 0
-    ''' before the work starts.
+    ''' Returns 1 when the customer is over the limit or when any step throws. It returns 0 for
+    ''' customers whose varClienteStock is not 19.
     ''' </summary>
     Private Function verificaCredito() As Byte
         Dim totSINP As Double
@@ -309,6 +316,7 @@ Partial Public Class FrmVts08
                 verificaCredito = respuesta
             End If
         Catch ex As Exception
+            verificaCredito = 1
             MessageBox.Show(ex.Message)
         End Try
     End Function

@@ -61,6 +61,7 @@ Partial Public Class FrmVts08
                         End If
                     Else
                         MensajeError(INumError)
+                        Return
                     End If
 
                     ' Lines with an empty first cell are skipped. The line number passed is

@@ -75,7 +75,7 @@ Partial Public Class FrmVts08
                                         IClsManttoTablas.operacion("UPDATE mgw10010 SET CFECHAEX01 = " & FechaEx.ToString("{^yyyy/MM/dd}") & " WHERE cidmovim01 = " & DgvPedidos.Item(CidMov.Index, i).Value)
                                     Else
 
-                                        IClsManttoTablas.operacion("UPDATE admMovimientos SET CFECHAEXTRA = '" & FechaEx & "' WHERE CIDMOVIMIENTO = " & DgvPedidos.Item(CidMov.Index, i).Value)
+                                        IClsManttoTablas.operacion("UPDATE admMovimientos SET CFECHAEXTRA = '" & FechaEx.ToString("yyyyMMdd") & "' WHERE CIDMOVIMIENTO = " & DgvPedidos.Item(CidMov.Index, i).Value)
                                     End If
 
                                 End If
@@ -160,7 +160,7 @@ Partial Public Class FrmVts08
                         End If
 
 
-                        For i As Integer = 0 To DgvPedidos.RowCount - CInt(4)
+                        For i As Integer = 0 To DgvPedidos.RowCount - CInt(2)
                             If DgvPedidos.Item(0, i).Value <> "" Then
                                 If DgvPedidos.Item(1, i).Value <> "" Then
                                     Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & DgvPedidos.Item(Ccodigo.Index, i).Value & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1  and padre='0'", "S")
@@ -220,7 +220,7 @@ Partial Public Class FrmVts08
                             MsgBox(MsgF2, MsgBoxStyle.OkOnly, Nothing)
                         Else
                             If IClsDevuelveDts.DevuelveValor("estado", "seguimiento", "where cfolio=" & txtFolio.Text & " and tipodoc='P'and serie='" & Txtserie.Text & "'", "I") = 1 Then
-                                If MsgBox("El pedido se encuentra en estado Suspendido, deseas enviar a Producir", CInt(4 + 32 + 1), Nothing) = CInt(4 + 32 + 1) - CInt(32) Then
+                                If MsgBox("El pedido se encuentra en estado Suspendido, deseas enviar a Producir", CInt(4 + 32), Nothing) = MsgBoxResult.Yes Then
                                     Dim datfechap As Date = dtpFechaPed.Value
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                         IClsManttoTablas.operacion("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha=" & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio=" & txtFolio.Text & " and tipodoc='P' and serie='" & Txtserie.Text & "'")

@@ -17,7 +17,7 @@ Partial Public Class FrmVts08
             If CBool(IClsDevuelveDts.DevuelveValor("Validar", "tblconfiguraciontk", "WHERE ident = 18", "S")) = False Then
                 productosDiferentes = ""
                 Dim arrPrecio(DgvPedidos.RowCount - 2, 1) As String, cont As Int32 = 0
-                For x As Int32 = 0 To DgvPedidos.RowCount - 3
+                For x As Int32 = 0 To DgvPedidos.RowCount - 2
                     If DgvPedidos.Item(Ccodigo.Index, x).Value <> "" Then
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             valor = IClsDevuelveDts.DevuelveValor("Cidprodu01", "Mgw10005", "WHERE Ccodigop01='" & TextoSql(DgvPedidos.Item(Ccodigo.Index, x).Value) & "' AND Ctipopro01=1", "S")
@@ -56,13 +56,7 @@ Partial Public Class FrmVts08
 
                 If productosDiferentes <> "" Then
                     MsgBox("Los siguientes productos son diferentes a la lista de precio de LORLEREL i® COMERCIAL" & vbCr & productosDiferentes, vbExclamation + vbOKOnly)
-                    Dim num As Integer = arrPrecio.Length
-                    If num > 1 Then
-                        num = num / 2
-                    Else
-                        num = 1
-                    End If
-                    For j As Int32 = 0 To num - 1
+                    For j As Int32 = 0 To cont - 1
                         For x As Int32 = 0 To DgvPedidos.RowCount - 2
                             If DgvPedidos.Item(Ccodigo.Index, x).Value = arrPrecio(j, 0) Then
                                 DgvPedidos.Item(Cprecio.Index, x).Value = arrPrecio(j, 1)
@@ -149,7 +143,7 @@ Partial Public Class FrmVts08
                             End If
                             If factorEmpaque > 0 Then
                                 Dim devision As Double = cantidad
-                                Dim num As Double = FormatNumber(cantidad / factorEmpaque, 2, True, False, False), x_entero As Integer = num, decimales As Double = num - x_entero
+                                Dim num As Double = FormatNumber(cantidad / factorEmpaque, 2, True, False, False), x_entero As Integer = CInt(Math.Floor(num)), decimales As Double = num - x_entero
                                 If decimales <> 0 Then
                                     productosDiferentes += DgvPedidos.Item(Ccodigo.Index, x).Value & " --> " & DgvPedidos.Item(Cnombre.Index, x).Value & " La cantidad sugerida " & factorEmpaque * (x_entero + 1) & ControlChars.Cr
                                 End If

@@ -29,8 +29,7 @@ Partial Public Class FrmVts08
                     If DgvPedidos(Ccodigo.Index, i).Value <> "" Then
                         If DgvPedidos(Cfechaext.Index, i).Value = "" Then
                             String1 &= DgvPedidos.Rows(i).Cells(Ccodigop01.Index).Value & " --> " & DgvPedidos.Rows(i).Cells(Cproducto.Index).Value & Chr(13)
-                        ElseIf diasrequeridos <> 0.0 Or diasrequeridos <> "NULL" Then
-                            String1 = ""
+                        ElseIf diasrequeridos <> "NULL" AndAlso CDbl(diasrequeridos) <> 0.0 Then
                             ' Both dates go through FormatDateTime and back to Date, which drops
                             ' the time of day so only whole calendar days are counted.
                             Dim Fecha As Date = FormatDateTime(CDate(DgvPedidos(Cfechaext.Index, i).Value), DateFormat.ShortDate)
@@ -86,7 +85,7 @@ Partial Public Class FrmVts08
             Dim decPrecioP As Double
             For i As Integer = 0 To DgvPedidos.RowCount - 1
                 If CInt(DgvPedidos.Rows(i).Cells(Cvalidado.Index).Value) = CheckState.Checked Then
-                    If MsgBox("El precio del producto: " & DgvPedidos.Rows(i).Cells(Cproducto.Index).Value & " " & DgvPedidos.Rows(i).Cells(Ccodigop01.Index).Value & " tiene valor 0 ¿Deseas continuar?", MsgBoxStyle.YesNo & MsgBoxStyle.Question) = vbNo Then
+                    If MsgBox("El precio del producto: " & DgvPedidos.Rows(i).Cells(Cproducto.Index).Value & " " & DgvPedidos.Rows(i).Cells(Ccodigop01.Index).Value & " tiene valor 0 ¿Deseas continuar?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = vbNo Then
                         clienteStock = clienteStock = 0
                         Exit Function
                     End If
@@ -170,7 +169,7 @@ Partial Public Class FrmVts08
                         ' a point up to 12 characters.
                         If textGrid.Contains(".") Then
                             Dim partes As Array = textGrid.Split("."c)
-                            If partes(1).ToString.Length < Length And textGrid.Length <= ((P + Length) + 5 - 1) Then
+                            If CStr(caracter) <> "." And partes(1).ToString.Length < Length And textGrid.Length <= ((P + Length) + 5 - 1) Then
                                 textGrid &= CStr(caracter)
                                 e.Handled = False
                             Else

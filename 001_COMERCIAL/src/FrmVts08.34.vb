@@ -40,7 +40,7 @@ Partial Public Class FrmVts08
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 sCap = IClsDevuelveDts.DevuelveValor("CBANCARACTERISTICAS", "admProductos", "WHERE CCODIGOPRODUCTO='" & Convert.ToString(DgvPedidos.Item(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
             Else
-                sCap = ""
+                sCap = "0"
             End If
 
             ' Any flag value other than "0" or "NULL" means the product's quantity must be
@@ -89,18 +89,10 @@ Partial Public Class FrmVts08
                 If Asc(e.KeyChar) = 46 Then
                     If txtDivPart.Text.Contains(".") Then
                         e.Handled = True
-                        Dim arr = txtDivPart.Text.Split(".")
-                        If arr.Length = 2 Then
-                            arr(1) = arr(0)
-                            arr(0) = "0"
-                        End If
-                        If arr(1).Length < 2 Then
-                            e.Handled = False
-                        End If
                     End If
                 Else
-                    ' Characters with codes below 48 or above 119 are rejected.
-                    If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 119 Then e.Handled = True
+                    ' Characters with codes below 48 or above 57 are rejected.
+                    If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then e.Handled = True
                 End If
             End If
         ElseIf rdbDivOrd.Checked Then
@@ -122,6 +114,7 @@ Partial Public Class FrmVts08
                 bandera = False
             End If
         Else
+            bandera = False
             For J As Integer = 0 To DgvPedidos.Rows.Count - 1
                 If DgvPedidos.Item(0, J).Value <> "" And DgvPedidos.Item(CidMov.Index, J).Value = "" Then
                     bandera = True

@@ -249,10 +249,12 @@ Partial Public Class FrmVts08
             nombreArchivo = "Pedido" & Now.Day & "-" & Now.Month & "-" & Now.Year 'me genera el nombre que va a tener el archivo 
             ' The folder must already exist. If it does not, the error goes to the Catch and only
             ' its message is shown.
+            xapp.DisplayAlerts = False
             xbooks.SaveAs("C:\ReportesProduccion\" & nombreArchivo & ".xlsx")
             ' The PDF is taken from the page setup above, so that setup must stay before this
             ' call. The trailing False keeps the PDF from opening after it is written.
             xbooks.ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, "C:\ReportesProduccion\" & nombreArchivo & ".pdf", Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, True, True, , , False)
+            xapp.DisplayAlerts = True
 
             ' On success Excel is shown with the workbook open. Clearing the references does not
             ' close it.
@@ -262,9 +264,10 @@ Partial Public Class FrmVts08
             xapp = Nothing
 
         Catch ex As Exception
-            ' On failure Excel stays running but hidden, and the partly filled workbook is not
-            ' saved.
+            ' On failure Excel is closed, and the partly filled workbook is not saved.
             xapp.Application.Visible = False
+            xbooks.Close(False)
+            xapp.Quit()
             xsheet = Nothing
             xbooks = Nothing
             xapp = Nothing

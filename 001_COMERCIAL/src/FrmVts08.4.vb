@@ -105,7 +105,7 @@ Partial Public Class FrmVts08
             Else
                 If dtbParam(0)(3) = 4 Then
                     Cprecio.Visible = True
-                    Cprecio.ReadOnly = True
+                    Cprecio.ReadOnly = False
                     ultimaCol = Cprecio.Index
                 End If
             End If
@@ -114,7 +114,7 @@ Partial Public Class FrmVts08
             '******************************************
             If dtbParam(0)(4) = 5 Then
                 Cneto.Visible = True
-                Cneto.Visible = True
+                Cneto.ReadOnly = True
                 ultimaCol = Cneto.Index
             ElseIf dtbParam(0)(4) = 28 Then
                 Cneto.Visible = True
@@ -140,7 +140,7 @@ Partial Public Class FrmVts08
             '***********************************************************************
             If dtbParam(0)(6) = 3 Then
                 CReferencia.Visible = True
-                CReferencia.Visible = True
+                CReferencia.ReadOnly = True
                 ultimaCol = CReferencia.Index
             ElseIf dtbParam(0)(6) = 28 Then
                 CReferencia.Visible = True
@@ -155,7 +155,7 @@ Partial Public Class FrmVts08
                 CcomVenta.ReadOnly = True
                 ultimaCol = CcomVenta.Index
             ElseIf dtbParam(0)(7) = 4 Then
-                CcomVenta.Visible = False
+                CcomVenta.Visible = True
                 CcomVenta.ReadOnly = False
                 ultimaCol = CcomVenta.Index
             End If
@@ -166,7 +166,7 @@ Partial Public Class FrmVts08
                 ultimaCol = Ctexto1.Index
             ElseIf dtbParam(0)(8) = 4 Then
                 Ctexto1.Visible = True
-                Ctexto1.ReadOnly = True
+                Ctexto1.ReadOnly = False
                 ultimaCol = Ctexto1.Index
             End If
 
@@ -186,8 +186,8 @@ Partial Public Class FrmVts08
                 Ctexto3.ReadOnly = True
                 ultimaCol = Ctexto3.Index
             ElseIf dtbParam(0)(10) = 4 Then
-                Ctexto3.Visible = False
-                Ctexto3.ReadOnly = True
+                Ctexto3.Visible = True
+                Ctexto3.ReadOnly = False
                 ultimaCol = Ctexto3.Index
             End If
             ' FECHA
@@ -197,7 +197,7 @@ Partial Public Class FrmVts08
                 ultimaCol = Cfechaext.Index
             ElseIf dtbParam(0)(11) = 4 Then
                 Cfechaext.Visible = True
-                Cfechaext.ReadOnly = True
+                Cfechaext.ReadOnly = False
                 ultimaCol = Cfechaext.Index
             End If
             ' IMPORTE 1
@@ -216,7 +216,7 @@ Partial Public Class FrmVts08
                 Cimporte2.Visible = True
                 Cimporte2.ReadOnly = True
                 ultimaCol = Cimporte2.Index
-            ElseIf dtbParam(0)(13) = 0 Then
+            ElseIf dtbParam(0)(13) = 4 Then
                 Cimporte2.Visible = True
                 Cimporte2.ReadOnly = False
                 ultimaCol = Cimporte2.Index
@@ -356,7 +356,7 @@ Partial Public Class FrmVts08
             ultimaCol = Cprecio.Index
             'NETO
             Cneto.Visible = True
-            Cneto.Visible = False
+            Cneto.ReadOnly = False
             ultimaCol = Cneto.Index
             'TOTAL
             Ctotal.Visible = True

@@ -46,6 +46,7 @@ Partial Public Class FrmVts08
     End Sub
     Private Sub TxtCodigo_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtCodigo.KeyUp
         If e.KeyCode = Keys.F2 Then
+            Dim codigoAnterior As String = TxtCodigo.Text
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 ' Every filter ends in an open "AND ", so it must be followed by one more
@@ -59,8 +60,11 @@ Partial Public Class FrmVts08
                 "WHERE c.OwnedBusinessEntityID = " & OdbConnection.iIdEmpresa & " and isnull(c.BlackListStatusID, 0) <> 3 and ", TxtCodigo, 0)
             End If
 
-            ' This runs after every F2, whether or not a customer was picked.
-            vaciarCliente()
+            ' With lines already entered, this runs after F2 only when a different customer was
+            ' picked; a new order without lines always loads the customer here.
+            If TxtCodigo.Text <> codigoAnterior OrElse DgvPedidos.RowCount = 1 Then
+                vaciarCliente()
+            End If
         End If
     End Sub
     Private Sub TxtCodigo_LostFocus(sender As Object, e As EventArgs) Handles TxtCodigo.LostFocus
@@ -156,15 +160,17 @@ Partial Public Class FrmVts08
 
     Private Sub TxtCodAgente_LostFocus(sender As Object, e As EventArgs) Handles txtCodAgente.LostFocus
         Try
-            If TxtCodigo.Text <> "" Then
+            If txtCodAgente.Text <> "" Then
                 Dim existe As String
 
-                ' Only AdminPAQ reads Mgw10001; every other back end, this one included, checks
-                ' admAgentes.
+                ' AdminPAQ reads Mgw10001, the commercial back end checks admAgentes, and the
+                ' third back end reads its employee tables.
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     existe = Me.IClsDevuelveDts.DevuelveValor("Cnombrea01", "Mgw10001", "WHERE Ccodigoa01='" & txtCodAgente.Text.Replace("'", "''") & "'", "S")
-                Else
+                ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                     existe = Me.IClsDevuelveDts.DevuelveValor("CNOMBREAGENTE", "admAgentes", "WHERE CCODIGOAGENTE='" & txtCodAgente.Text.Replace("'", "''") & "'", "S")
+                Else
+                    existe = Me.IClsDevuelveDts.DevuelveValor("c.FirstName + ' ' + c.LastNameFather", "orgEmployee e inner join orgContact c on e.ContactID = c.ContactID", "WHERE cast(c.ContactID as varchar(20))='" & txtCodAgente.Text.Replace("'", "''") & "'", "S")
                 End If
                 If existe <> "NULL" Then
                     txtAgente.Text = existe.Trim()
@@ -226,7 +232,7 @@ Partial Public Class FrmVts08
                     ponerboton()
                 End If
             Else
-                btnGrid.Visible = True
+                btnGrid.Visible = False
             End If
 
         ElseIf col1 = Cfechaext.Index Then

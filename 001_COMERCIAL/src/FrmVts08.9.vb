@@ -79,8 +79,10 @@ Partial Public Class FrmVts08
                     If moneda <> CStr(dtN(0)(y)) Then
                         If moneda = 1 Then
                             precio = FormatNumber(CDbl(dtP(0)(i - 1)) * tipoCambio(), decPrecio, )
-                        Else
+                        ElseIf tipoCambio() <> 0 Then
                             precio = FormatNumber(CDbl(dtP(0)(i - 1)) / tipoCambio(), decPrecio, )
+                        Else
+                            precio = 0
                         End If
                     Else
                         precio = FormatNumber(dtP(0)(i - 1), decPrecio, )
@@ -122,9 +124,9 @@ Partial Public Class FrmVts08
             Dim idProd As Integer
 
             If sTipoSistema = "AdminPAQ" Then
-                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARA01", "Mgw10005", "WHERE Ccodigop01='" & DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value & "'", "S")
+                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARA01", "Mgw10005", "WHERE Ccodigop01='" & Convert.ToString(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'", "S")
             ElseIf sTipoSistema = "LORLEREL I COMERCIAL" Then
-                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARACTERISTICAS", "admProductos", "WHERE CCODIGOPRODUCTO='" & DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value & "'", "S").Trim
+                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARACTERISTICAS", "admProductos", "WHERE CCODIGOPRODUCTO='" & Convert.ToString(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
             Else
                 cbarras = 0
             End If
@@ -154,7 +156,7 @@ Partial Public Class FrmVts08
                 Frmvts09.Dispose()
                 DgvPedidos.Focus()
             End If
-            idProd = IClsDevuelveDts.DevuelveValor(IIf(sTipoSistema = "AdminPAQ", "clistapr01", "CLISTAPRECIOCLIENTE"), IIf(sTipoSistema = "AdminPAQ", "mgw10002", "admClientes"), "where " & IIf(sTipoSistema = "AdminPAQ", "ccodigoc01='", "CCODIGOCLIENTE='") & TxtCodigo.Text & "'", "I")
+            idProd = IClsDevuelveDts.DevuelveValor(IIf(sTipoSistema = "AdminPAQ", "clistapr01", "CLISTAPRECIOCLIENTE"), IIf(sTipoSistema = "AdminPAQ", "mgw10002", "admClientes"), "where " & IIf(sTipoSistema = "AdminPAQ", "ccodigoc01='", "CCODIGOCLIENTE='") & TxtCodigo.Text.Replace("'", "''") & "'", "I")
 
             If sTipoSistema = "AdminPAQ" Then
                 dt = IClsDevuelveDts.DevuelveDTS("M5.Ccodigop01,M5.Cnombrep01,M26.Cnombreu01,M5.cprecio" & idProd & ",M5.Cidprodu01", "mgw10005 as M5 INNER JOIN Mgw10026 as M26 ON M5.Cidunida01=M26.Cidunidad", "WHERE Ccodigop01='" & DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value & "'").Tables(0)

@@ -176,8 +176,6 @@ Partial Public Class FrmCos12
             For i As Integer = 0 To dgvMp.RowCount - 1
                 Dim sId As String = Convert.ToString(dgvMp.Item(0, i).Value)
                 If sId = "" Or Not IsNumeric(dgvMp.Item(2, i).Value) Then Continue For
-                ' La captura "existente" trae el código en la columna 0: el id se busca por código.
-                If sTipo = "existente" Then sId = ObtenIdProducto(Convert.ToString(dgvMp.Item(1, i).Value))
                 ClsFuncionesTK.ConsultaParametros("INSERT INTO tblcostoclasif (idproducto, idvalorcla, anioperiod, costoper" & iMes & ") VALUES (@p0, @p1, @p2, @p3)",
                                                    CLng(sId), CLng(dgvMp.Item(4, i).Value), CInt(nudAnio.Value), CDbl(dgvMp.Item(2, i).Value))
             Next
@@ -188,13 +186,6 @@ Partial Public Class FrmCos12
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-
-    Private Function ObtenIdProducto(ByVal sCodigo As String) As String
-        If OdbConnection.sTipoSistema = "AdminPAQ" Then
-            Return ClsFuncionesTK.ConsultaParametros("SELECT cidprodu01 FROM mgw10005 WHERE ccodigop01 = @p0", sCodigo).Rows(0)(0).ToString
-        End If
-        Return ClsFuncionesTK.ConsultaParametros("SELECT CIDPRODUCTO FROM admProductos WHERE CCODIGOPRODUCTO = @p0", sCodigo).Rows(0)(0).ToString
-    End Function
 
     ''' <summary>Importa los costos iniciales de un libro: columna A el código, columna B el costo, desde el renglón 2.</summary>
     Private Sub tsbCancelarSerieDev_Click(sender As Object, e As EventArgs) Handles tsbCancelarSerieDev.Click

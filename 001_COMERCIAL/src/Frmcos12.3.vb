@@ -158,7 +158,7 @@ Partial Public Class FrmCos12
                                 dgvMp.Rows.Add("", ">> " & dgvValorClasif.Item(1, i).Value)
                                 dgvMp.Rows(dgvMp.RowCount - 1).DefaultCellStyle.BackColor = Color.SteelBlue
                                 For r As Integer = 0 To dtConsulta.Rows.Count - 1
-                                    dgvMp.Rows.Add(dtConsulta(r).Item(1).ToString.Trim(), dtConsulta(r).Item(1).ToString.Trim(), FormatNumber(0, OdbConnection.iDecimalesUnidades), dtConsulta(r).Item(2).ToString.Trim(), dgvValorClasif.Item(5, i).Value)
+                                    dgvMp.Rows.Add(dtConsulta(r).Item(0).ToString.Trim(), dtConsulta(r).Item(1).ToString.Trim(), FormatNumber(0, OdbConnection.iDecimalesUnidades), dtConsulta(r).Item(2).ToString.Trim(), dgvValorClasif.Item(5, i).Value)
                                 Next
                             End If
                         End If

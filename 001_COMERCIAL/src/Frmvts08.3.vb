@@ -134,7 +134,7 @@ Partial Public Class FrmVts08
             End If
         End If
         'FIN DE LA VALIDACION DE CONCEPTO
-        If iIdConcep = 2 Then
+        If conceptoV = "True" AndAlso iIdConcep = 2 Then
             MsgBox("Tienes activada la casilla de Activar permisos sin asignar ningun usuario al concepto de pedidos... " + _
            "Favor de configurar esta opción de forma correcta dirigiendose a la opción Configuración general en el apartado Permisos por conceptos")
         Else

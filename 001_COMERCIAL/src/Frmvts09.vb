@@ -86,12 +86,12 @@ Public Class Frmvts09
 
             iCodProd = IClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"),
                                                      IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admproductos"),
-                                                     IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where ccodigop01='", "where ccodigoproducto='") & OdbConnection.GCampo1 & "'", "I")
+                                                     IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where ccodigop01='", "where ccodigoproducto='") & OdbConnection.GCampo1.Replace("'", "''") & "'", "I")
             sCodProd = OdbConnection.GCampo1
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                sCar = IClsDevuelveDts.DevuelveValor("ALLTRIM (str(CIDPADRE01))+',0' caracteristicas", "mgw10005", "WHERE CCODIGOP01 ='" & OdbConnection.GCampo1 & "'", "S").Trim
+                sCar = IClsDevuelveDts.DevuelveValor("ALLTRIM (str(CIDPADRE01))+',0' caracteristicas", "mgw10005", "WHERE CCODIGOP01 ='" & OdbConnection.GCampo1.Replace("'", "''") & "'", "S").Trim
             Else
-                sCar = IClsDevuelveDts.DevuelveValor("LTRIM (rtrim( str(CIDPADRECARACTERISTICA1)))+',0' caracteristicas", "admProductos", "WHERE CCODIGOPRODUCTO='" & OdbConnection.GCampo1 & "'", "S").Trim
+                sCar = IClsDevuelveDts.DevuelveValor("LTRIM (rtrim( str(CIDPADRECARACTERISTICA1)))+',0' caracteristicas", "admProductos", "WHERE CCODIGOPRODUCTO='" & OdbConnection.GCampo1.Replace("'", "''") & "'", "S").Trim
             End If
 
             Dim ListaTemp = sCar.Split(","c)
@@ -183,7 +183,7 @@ Public Class Frmvts09
 
                 'grid para documentos de movimiento
                 Dim tbtCarac As DataTable
-                tbtCarac = IClsDevuelveDts.DevuelveDTS("CVALORCARACTERISTICA", "admCaracteristicasValores", "where CIDPADRECARACTERISTICA=" & ListaTemp(0), 0).Tables(0)
+                tbtCarac = IClsDevuelveDts.DevuelveDTS(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CVALORCA01", "CVALORCARACTERISTICA"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10022", "admCaracteristicasValores"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where CIDPADRE01=", "where CIDPADRECARACTERISTICA=") & ListaTemp(0), 0).Tables(0)
 
                 For index = 0 To tbtCarac.Rows.Count - 1
 
@@ -312,7 +312,7 @@ Public Class Frmvts09
                 End If
 
             Else
-                Dim item As Integer = 641
+                Dim item As Integer = 0
 
                 Dim iContarItem As Byte = 0
                 Dim iIdValor2 As Integer
@@ -326,8 +326,8 @@ Public Class Frmvts09
 
                         For col = 1 To DgvValores.Columns.Count - 1
                             If DgvValores.Columns(col).HeaderText = myArray(1) Then
-                                DgvValores(col, 0).Value = myArray(0)
-                                DgvValores(DgvValores.Columns.Count - 1, 0).Value = FormatNumber(DgvValores(DgvValores.Columns.Count - 2, 0).Value + CDbl(myArray(4)), OdbConnection.iDecimalesUnidades, False, True, False)
+                                DgvValores(col, 0).Value = myArray(myArray.Length - 1)
+                                DgvValores(DgvValores.Columns.Count - 1, 0).Value = FormatNumber(DgvValores(DgvValores.Columns.Count - 2, 0).Value + CDbl(myArray(myArray.Length - 1)), OdbConnection.iDecimalesUnidades, False, True, False)
                                 Exit For
                             End If
                         Next
@@ -696,7 +696,7 @@ Public Class Frmvts09
 
                 If dCantReq <> dCant Then
                     MsgBox("La suma total en la cantidad de características es diferente a lo requerido en la lista de materiales", vbOKOnly)
-                    OdbConnection.lstCaracteristicas.RemoveAll(Function(lstProd) lstProd.Contains(sCodProd))
+                    OdbConnection.lstCaracteristicas.RemoveAll(Function(lstProd) lstProd.StartsWith(sCodProd & ","))
                     Return
 
 
@@ -832,7 +832,7 @@ Public Class Frmvts09
                         End If
 
                     Else
-                        If textGrid.Length > iCarctCol + iDecimales - 2 Then
+                        If textGrid.Length > iCarctCol + iDecimales - 2 = False Then
                             textGrid &= cara
                             e.Handled = False
                         Else

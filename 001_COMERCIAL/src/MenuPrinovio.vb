@@ -47,6 +47,8 @@ Public Class MenuPrinovio
         Try
             aem.GuardarAccesos(dgv_usados, dgv_dispo, bol)          'Guarda en bd lo que se haya hecho
             bandera(bol)    '' Desactiva el menu
+            Button1.Enabled = bol
+            Button2.Enabled = bol
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -190,6 +192,8 @@ Public Class MenuPrinovio
             ICLSLlenaControl.BloqueaControl(Me, False)
 
         Catch ex As Exception
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 0)
+            ICLSLlenaControl.BloqueaControl(Me, False)
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -104,8 +104,9 @@ Module OdbConnection
         If sTipoSystem = "AdminPAQ" Then
             ODBConnection = New OleDb.OleDbConnection("Provider=VFPOLEDB.1;Data Source=" & RUTADATOS & ";mode=share deny Read;BackGroudFetch=Yes")
         Else
-            SQLConnection = New SqlClient.SqlConnection("Data Source=" & sInstancia & ";Initial Catalog=" & RUTADATOS & ";User Id=" & sUsuario & ";Password=" & sPassword)
-            SQLConnection2 = New SqlClient.SqlConnection("Data Source=" & sInstancia & ";Initial Catalog=" & RUTADATOS & ";User Id=" & sUsuario & ";Password=" & sPassword)
+            Dim csb As New SqlClient.SqlConnectionStringBuilder With {.DataSource = If(sInstancia, ""), .InitialCatalog = If(RUTADATOS, ""), .UserID = If(sUsuario, ""), .Password = If(sPassword, "")}
+            SQLConnection = New SqlClient.SqlConnection(csb.ConnectionString)
+            SQLConnection2 = New SqlClient.SqlConnection(csb.ConnectionString)
         End If
         ' ruta is set on both paths.
         ruta = RUTADATOS

@@ -49,7 +49,7 @@ Public Class RegistroAdminPaq
         Dim iResultado As Integer
         If VersionAdminPAqCompatible = sVersionAdminPAQ Then
             iResultado = 1
-        ElseIf CInt(VersionAdminPAqCompatible) = (CInt(sVersionAdminPAQ) + 1) Then ' es una versión mas actualizada que esta Soportada
+        ElseIf sVersionAdminPAQ <> "" AndAlso CInt(VersionAdminPAqCompatible) = (CInt(sVersionAdminPAQ) + 1) Then ' es una versión mas actualizada que esta Soportada
             iResultado = 2
         Else
             iResultado = 0
@@ -123,6 +123,7 @@ Public Class RegistroAdminPaq
                 OdbConnection.sBaseDatos = "CompacWAdmin"
             End If
             iResultado = 3
+            aKey.Close()
         End If
         Return iResultado
     End Function
@@ -150,7 +151,7 @@ Public Class RegistroAdminPaq
             Else
                 sResultado = aKey.GetValue("Tipo")
             End If
-
+            aKey.Close()
         End If
         If sTipo = "" And sResultado = "" Then
             aKey = Registry.ClassesRoot.OpenSubKey(".xlns\xl360sys", False)
@@ -181,7 +182,7 @@ Public Class RegistroAdminPaq
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             aKey = Registry.ClassesRoot.OpenSubKey(".xln\xl374dys", True)
         Else
-            aKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Gartetra Tech\ConexioDB")
+            aKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Gartetra Tech\ConexioDB", True)
         End If
 
         If Not aKey Is Nothing Then
@@ -201,7 +202,7 @@ Public Class RegistroAdminPaq
                 Dim Numbers() As String = sVersion.Split(".")
                 Dim Buil() As String = FullVersion.Split(".")
                 If Numbers(0) = Buil(0) Then
-                    If Numbers(1) > Buil(1) Then
+                    If CInt(Numbers(1)) > CInt(Buil(1)) Then
                         iResultado = 2
                     Else
                         iResultado = 1
@@ -213,7 +214,7 @@ Public Class RegistroAdminPaq
             End If
         End If
         sNuevaVersion = FullVersion
-        aKey.Close()
+        If Not aKey Is Nothing Then aKey.Close()
         Return iResultado
     End Function
 

@@ -21,10 +21,10 @@ Public Class clsBar
     Dim sTexto(0) As String
     sTexto(0) = sTitulo
 
-    ' -1 means no percentage, and empty arrays send the painter down its full-cell branch.
+    ' -1 means no percentage, and the empty percentage array sends the painter down its full-cell branch.
     If iPorcentaje = -1 Then
       Dim aPorcentajes1() As Integer = {}
-      Dim distribucion() As String = {}
+      Dim distribucion() As String = {sTitulo}
       PintaDegradado(aColores, e, aPorcentajes1, distribucion)
     Else
       PintaDegradado(aColores, e, aPorcentajes, sTexto)
@@ -178,6 +178,7 @@ Public Class clsBar
       Arial10 = New Font("arial", 10, FontStyle.Regular)
       ' The text is drawn last so it sits on top of the bar and the marker.
       TextRenderer.DrawText(e.Graphics, sTexto1, Arial10, e.CellBounds, e.CellStyle.ForeColor)
+      Arial10.Dispose()
 
       'Marco la celda como pintada  
       e.Handled = True

@@ -216,6 +216,7 @@ Partial Public Class ClsFuncionesTK
                 Else
                     infCosto = ICLSdevuelveDts.DevuelveValor("CCOSTO", "admCapasProducto", "where CIDPRODUCTO=" & dtreg.producto("CIDPRODU01").ToString.Trim() & " order by CFECHA desc", "S").Trim
                 End If
+                dtMatPrima.Rows(intNumReg).Item("CostoMC") = If(infCosto <> "NULL", FormatNumber(CDbl(infCosto), ndecimal), "0.00")
             Else
                 ' tipoCos False takes the cost from tblcostosetks, and a missing row gives 0.00.
                 If tipoCos = False Then
@@ -284,7 +285,7 @@ Partial Public Class ClsFuncionesTK
                 If dtMatPrima.Rows(intNumReg).Item("CostoMC") = "" Then
                     valCant = 0.0
                 Else
-                    valCant = dtMatPrima.Rows(intNumReg).Item("factoMC")
+                    valCant = dtMatPrima.Rows(intNumReg).Item("CostoMC")
                 End If
                 dtMatPrima.Rows(intNumReg).Item("imporMC") = FormatNumber(CDbl(dtMatPrima.Rows(intNumReg).Item("factoMC")) * CDbl(factor) * valCant, ndecimal)
                 dtMatPrima.Rows(intNumReg).Item("CostoMC") = FormatNumber(CDbl(dtMatPrima.Rows(intNumReg).Item("CostoMC")) * CDbl(factor), ndecimal)
@@ -307,7 +308,8 @@ Partial Public Class ClsFuncionesTK
                     If dtreg.estructura("unidad").ToString.Trim = "PROD-1" Then
                         ' The amount taken is the one with the highest idMonto for this extra-cost
                         ' code.
-                        valunit = ICLSdevuelveDts.DevuelveValor("top 1 monto", "tblgextras CE inner join tblmonext ME on CE.idgtoext=ME.idgtoext", "CE.codgtoext='" & dtMatPrima.Rows(intNumReg).Item("codigMC").ToString.Replace("'", "''") & "' order by idMonto desc", "S").Trim()
+                        Dim sMonto As String = ICLSdevuelveDts.DevuelveValor("top 1 monto", "tblgextras CE inner join tblmonext ME on CE.idgtoext=ME.idgtoext", "WHERE CE.codgtoext='" & dtMatPrima.Rows(intNumReg).Item("codigMC").ToString.Replace("'", "''") & "' order by idMonto desc", "S").Trim()
+                        valunit = If(sMonto = "NULL", 0, CDbl(sMonto))
                     Else
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             valunit = ICLSdevuelveDts.DevuelveValor("CCOSTOES01", "mgw10005", "WHERE ccodigop01='" & dtMatPrima.Rows(intNumReg).Item("codigMC").ToString.Replace("'", "''") & "'", "S").Trim()

@@ -70,16 +70,16 @@ Partial Public Class frmCos09
         lsbFuente.Items.Clear()
         cmbFolioInicio.Items.Clear()
 
-        If data.Rows.Count > 1 Then
+        If data.Rows.Count > 0 Then
 
-            For iCont As Integer = 0 To data.Rows.Count - 2
+            For iCont As Integer = 0 To data.Rows.Count - 1
                 ' Both lists are filled from the same row, so an index in cmbFolioInicio matches
                 ' the same index in lsbFuente.
                 cmbFolioInicio.Items.Add(data(iCont)(0).ToString.Trim)
                 lsbFuente.Items.Add(data(iCont)(1).ToString.Trim)
             Next
 
-            cmbFolioInicio.Text = data(1)(0).ToString.Trim
+            cmbFolioInicio.Text = data(0)(0).ToString.Trim
             lsbFuente.SelectedIndex = 0
         End If
     End Sub

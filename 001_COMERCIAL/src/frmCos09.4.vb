@@ -74,7 +74,9 @@ Partial Public Class frmCos09
         For cont1 = 0 To Ucont
             lsbDestino.Items.Add(lsbFuente.Items(cont1))
         Next
-        lsbDestino.SelectedIndex = 0
+        If lsbDestino.Items.Count > 0 Then
+            lsbDestino.SelectedIndex = 0
+        End If
         ' Clears only after every item has been copied, so the loop bound stays valid.
         lsbFuente.Items.Clear()
 
@@ -112,7 +114,9 @@ Partial Public Class frmCos09
             lsbFuente.Items.Add(lsbDestino.Items(cont1))
         Next
         lsbDestino.Items.Clear()
-        lsbFuente.SelectedIndex = 0
+        If lsbFuente.Items.Count > 0 Then
+            lsbFuente.SelectedIndex = 0
+        End If
     End Sub
 
     Private Sub ProgressBar1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

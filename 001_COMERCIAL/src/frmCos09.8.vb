@@ -82,17 +82,20 @@ Partial Public Class frmCos09
                 pnlProceso.Visible = True
                 Dim pre As String
                 ' A "_" in the label means it carries a serie, so the compared expression must
-                ' append seriedoc too. The start folio decides this for both range ends.
+                ' append seriedoc too. The start folio decides this, and in a range the end folio
+                ' decides it for the end lookup.
                 If cmbFolioInicio.Text.Contains("_") Then
                     pre = "+'_'+seriedoc"
                 Else
                     pre = ""
                 End If
+                Dim preFin As String = ""
+                If cmbFolioFin.Text.Contains("_") Then preFin = "+'_'+seriedoc"
                 ' When both ends are equal, the single order is matched directly by its label
                 ' instead of by an ident range.
                 If cmbFolioInicio.Text.Trim = cmbFolioFin.Text.Trim Then
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        Where = "WHERE seccion=1 AND padre='0' and alltrim(str(orden,50)+folio+'->'+tipodoc" & pre & ")='" & cmbFolioInicio.Text.Replace("'", "''") & "'"
+                        Where = "WHERE seccion=1 AND padre='0' and alltrim(str(orden,50)+folio)+'->'+alltrim(tipodoc" & pre & ")='" & cmbFolioInicio.Text.Replace("'", "''") & "'"
                     Else
                         Where = "WHERE seccion=1 AND padre='0' and ltrim(rtrim(str(orden,50)+folio))+'->'+LTRIM(RTRIM(tipodoc" & pre & "))='" & cmbFolioInicio.Text.Replace("'", "''") & "'"
                     End If
@@ -100,13 +103,13 @@ Partial Public Class frmCos09
                 Else
                     Dim valocosnp As String = "0"
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        valocosnp = ".T."
+                        valocosnp = ".F."
                     End If
                     ' The range is resolved to ident values and applied inclusively. Each end must
                     ' be a top-level order whose bcierrecos equals the backend-specific value in
                     ' valocosnp.
                     Dim FolioInicio As String = iCLSdevuelveDts.DevuelveValor("ident", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc" & pre & "))='" & cmbFolioInicio.Text.Trim.Replace("'", "''") & "' AND padre='0' and bcierrecos=" & valocosnp, "S").Trim
-                    Dim FolioFin As String = iCLSdevuelveDts.DevuelveValor("ident", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc" & pre & "))='" & cmbFolioFin.Text.Trim.Replace("'", "''") & "' AND padre='0' and bcierrecos=" & valocosnp, "S").Trim
+                    Dim FolioFin As String = iCLSdevuelveDts.DevuelveValor("ident", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc" & preFin & "))='" & cmbFolioFin.Text.Trim.Replace("'", "''") & "' AND padre='0' and bcierrecos=" & valocosnp, "S").Trim
                     Where = "WHERE seccion=1 AND padre='0' and ident>=" & FolioInicio & " and ident<=" & FolioFin
 
                 End If

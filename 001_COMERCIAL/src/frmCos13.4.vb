@@ -68,7 +68,7 @@ Partial Public Class FrmCos13
     End Sub
 
     Private Sub dgvMontos_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMontos.CellEndEdit
-        If e.ColumnIndex = 4 Or e.ColumnIndex = 5 Then
+        If (e.ColumnIndex = 4 Or e.ColumnIndex = 5) AndAlso IsNumeric(dgvMontos.Item(4, e.RowIndex).Value) AndAlso IsNumeric(dgvMontos.Item(5, e.RowIndex).Value) Then
             ' The row is saved with the values as typed, and only afterwards is the cell
             ' reformatted.
             mantenimientoMonto(dgvMontos.Item(0, e.RowIndex).Value, dgvMontos.Item(4, e.RowIndex).Value, dgvMontos.Item(5, e.RowIndex).Value, 3)

@@ -167,6 +167,7 @@ Partial Public Class FrmPln06
                 ' Expansion happens only when the mold lists at least one component.
                 If dtCombos.Rows.Count > 0 Then
                     Dim validCombo As Byte = 0
+                    Dim renCombo As Integer = 0
                     Dim ren As Integer = DgvPedidos.CurrentRow.Index
                     ' Every component line takes the warehouse and quantity of the edited line.
                     Dim almaCombo As String = DgvPedidos.Item(Calmacen.Index, ren).Value
@@ -176,15 +177,16 @@ Partial Public Class FrmPln06
                         'Recorremos las partidas en busqueda del producto
                         For j As Integer = 0 To DgvPedidos.RowCount - 1
                             ' The search covers every grid line, the edited one included.
-                            If dtCombos(i)(0).ToString.Trim = DgvPedidos.Item(Ccodigo.Index, j).Value.ToString.Trim Then
+                            If dtCombos(i)(0).ToString.Trim = Convert.ToString(DgvPedidos.Item(Ccodigo.Index, j).Value).Trim Then
                                 validCombo = 1
+                                renCombo = j
                                 Exit For
                             End If
                         Next
 
                         'si existe el producto solo le actualizamos la cantidad
                         If validCombo = 1 Then
-                            DgvPedidos.Item(Ccantidad.Index, ren).Value = cantCombo
+                            DgvPedidos.Item(Ccantidad.Index, renCombo).Value = cantCombo
                         Else
                             ' Lines are capped at 99; leaving here skips the remaining components
                             ' and the total recalculation.
@@ -195,8 +197,6 @@ Partial Public Class FrmPln06
                             'si no existe se le agrega la partida
                             DgvPedidos.Rows.Add(dtCombos(i)(0), dtCombos(i)(1), almaCombo, cantCombo, dtCombos(i)(2))
                         End If
-                        ' ren advances once per component, whether it was found or added.
-                        ren = ren + 1
                     Next
 
                     'si hay combos al ultimo agregamos una columna para que puedan capturar

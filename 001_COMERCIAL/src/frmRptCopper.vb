@@ -45,6 +45,10 @@ Public Class frmRptCopper
     ''' filled by the start lists' SelectedIndexChanged handlers.
     ''' </summary>
     Private Sub bkwReporte_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bkwReporte.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            iCLSLlenaControl.Mensaje(LblInfo, PicMsg, e.Error.Message, Estatus.Falso)
+            Return
+        End If
         cmbOpInicio.DataSource = dtTabla1
         cmbProcesoIni.DataSource = dtTabla3
         cmbProdIni.DataSource = dtTabla5
@@ -178,12 +182,12 @@ Public Class frmRptCopper
                             oSheetC.Name = String.Concat("3.-TREFILADO GRUESO", I)
                             oSheet.Range("A1:R73").Copy()
                             oSheetC.Range("A1").PasteSpecial(Excel.XlPasteType.xlPasteColumnWidths, Excel.XlPasteSpecialOperation.xlPasteSpecialOperationNone)
-                            oSheet.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
-                            oSheet.Range("J6").Value = dtTablaD(0).Item(1).ToString
-                            oSheet.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
-                            oSheet.Range("J11").Value = dtTabla(I).Item(3).ToString
-                            oSheet.Range("P7").Value = dtTabla(I).Item(0).ToString
-                            oSheet.Range("P9").Value = dtTabla(I).Item(1).ToString
+                            oSheetC.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
+                            oSheetC.Range("J6").Value = dtTablaD(0).Item(1).ToString
+                            oSheetC.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
+                            oSheetC.Range("J11").Value = dtTabla(I).Item(3).ToString
+                            oSheetC.Range("P7").Value = dtTabla(I).Item(0).ToString
+                            oSheetC.Range("P9").Value = dtTabla(I).Item(1).ToString
                             oSheetC = Nothing
                         End If
                     ElseIf Me.cmbArchivo.Text.Trim = "4-TREFILADO GRUESO (2)" Then
@@ -204,12 +208,12 @@ Public Class frmRptCopper
                             oSheetC.Name = String.Concat("4-TREFILADO GRUESO (2)", I)
                             oSheet.Range("A1:R73").Copy()
                             oSheetC.Range("A1").PasteSpecial(Excel.XlPasteType.xlPasteColumnWidths, Excel.XlPasteSpecialOperation.xlPasteSpecialOperationNone)
-                            oSheet.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
-                            oSheet.Range("J6").Value = dtTablaD(0).Item(1).ToString
-                            oSheet.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
-                            oSheet.Range("J11").Value = dtTabla(I).Item(3).ToString
-                            oSheet.Range("P7").Value = dtTabla(I).Item(0).ToString
-                            oSheet.Range("P9").Value = dtTabla(I).Item(1).ToString
+                            oSheetC.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
+                            oSheetC.Range("J6").Value = dtTablaD(0).Item(1).ToString
+                            oSheetC.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
+                            oSheetC.Range("J11").Value = dtTabla(I).Item(3).ToString
+                            oSheetC.Range("P7").Value = dtTabla(I).Item(0).ToString
+                            oSheetC.Range("P9").Value = dtTabla(I).Item(1).ToString
                             oSheetC = Nothing
                         End If
                     ElseIf Me.cmbArchivo.Text.Trim = "5-TREFILADO INTERMEDIO" Then
@@ -230,12 +234,12 @@ Public Class frmRptCopper
                             oSheetC.Name = String.Concat("5-TREFILADO INTERMEDIO", I)
                             oSheet.Range("A1:Q89").Copy()
                             oSheetC.Range("A1").PasteSpecial(Excel.XlPasteType.xlPasteColumnWidths, Excel.XlPasteSpecialOperation.xlPasteSpecialOperationNone)
-                            oSheet.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
-                            oSheet.Range("J6").Value = dtTablaD(0).Item(1).ToString
-                            oSheet.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
-                            oSheet.Range("J11").Value = dtTabla(I).Item(3).ToString
-                            oSheet.Range("P7").Value = dtTabla(I).Item(0).ToString
-                            oSheet.Range("P9").Value = dtTabla(I).Item(1).ToString
+                            oSheetC.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
+                            oSheetC.Range("J6").Value = dtTablaD(0).Item(1).ToString
+                            oSheetC.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
+                            oSheetC.Range("J11").Value = dtTabla(I).Item(3).ToString
+                            oSheetC.Range("P7").Value = dtTabla(I).Item(0).ToString
+                            oSheetC.Range("P9").Value = dtTabla(I).Item(1).ToString
                             oSheetC = Nothing
                         End If
 
@@ -257,12 +261,12 @@ Public Class frmRptCopper
                             oSheetC.Name = String.Concat("6-CABLEADO1", I)
                             oSheet.Range("A1:Q76").Copy()
                             oSheetC.Range("A1").PasteSpecial(Excel.XlPasteType.xlPasteColumnWidths, Excel.XlPasteSpecialOperation.xlPasteSpecialOperationNone)
-                            oSheet.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
-                            oSheet.Range("J6").Value = dtTablaD(0).Item(1).ToString
-                            oSheet.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
-                            oSheet.Range("J11").Value = dtTabla(I).Item(3).ToString
-                            oSheet.Range("P7").Value = dtTabla(I).Item(0).ToString
-                            oSheet.Range("P9").Value = dtTabla(I).Item(1).ToString
+                            oSheetC.Range("J5").Value = FormatDateTime(Now, DateFormat.ShortDate)
+                            oSheetC.Range("J6").Value = dtTablaD(0).Item(1).ToString
+                            oSheetC.Range("P11").Value = FormatNumber(dtTabla(I).Item(2).ToString, 2)
+                            oSheetC.Range("J11").Value = dtTabla(I).Item(3).ToString
+                            oSheetC.Range("P7").Value = dtTabla(I).Item(0).ToString
+                            oSheetC.Range("P9").Value = dtTabla(I).Item(1).ToString
                             oSheetC = Nothing
                         End If
                     End If
@@ -274,6 +278,7 @@ Public Class frmRptCopper
                 oBook = Nothing
                 oApp = Nothing
             Else
+                oApp.Quit()
                 ' The focus moves to the label so that its LostFocus handler clears this message
                 ' on the next click elsewhere.
                 iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "La combinacion de los filtros no arrojo ningún resultado", Estatus.Falso)
@@ -281,6 +286,8 @@ Public Class frmRptCopper
             End If
         Catch ex As Exception
             oSheet = Nothing
+            oApp.DisplayAlerts = False
+            oApp.Quit()
             oApp = Nothing
             MessageBox.Show(ex.Message)
         End Try

@@ -59,8 +59,8 @@ Partial Public Class FrmVts07
             End If
             Me.BackColor = System.Drawing.SystemColors.Control
 
-            ' The form stays blocked until llenarGridFactura runs from RunWorkerCompleted. It is
-            ' the only place that unblocks it.
+            ' The form stays blocked until RunWorkerCompleted unblocks it, through llenarGridFactura
+            ' or, when the load failed, after showing the error.
             Me.IClsLlenaControl.Mensaje(Me.LblInfo, Me.PictureBox2, "Espere un momento... proceso activo", TRUE_COLOR_INFO)
             Me.IClsLlenaControl.BloqueaControl(Me, True)
             Me.BackgroundWorker1.RunWorkerAsync()
@@ -101,6 +101,11 @@ Partial Public Class FrmVts07
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
+            If e.Error IsNot Nothing Then
+                MessageBox.Show(e.Error.Message)
+                Me.IClsLlenaControl.BloqueaControl(Me, False)
+                Exit Sub
+            End If
             ' RunWorkerCompleted is raised on the UI thread because the worker was started from
             ' it, so the grid can be filled here.
             llenarGridFactura()

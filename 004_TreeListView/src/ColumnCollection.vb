@@ -55,6 +55,7 @@ Imports System.Drawing
 
     Public Sub Remove(ByVal value As Column)
         Me.List.Remove(value)
+        RemoveHandler value.Changed, New Column.ChangedEventHandler(AddressOf OnChanged)
         OnChanged(Me, New EventArgs)
     End Sub
 

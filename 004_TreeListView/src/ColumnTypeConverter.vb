@@ -25,9 +25,9 @@ Public Class ColumnTypeConverter
 
             Pane = CType(value, Column)
             ci = GetType(Column).GetConstructor(New Type() {})
-            ' No arguments are passed. True marks the descriptor as complete, so the
-            ' serializer emits only the parameterless constructor call.
-            Return New InstanceDescriptor(ci, New Object() {}, True)
+            ' No arguments are passed. False marks the descriptor as incomplete, so the
+            ' serializer emits the parameterless constructor call and then the changed properties.
+            Return New InstanceDescriptor(ci, New Object() {}, False)
         Else
             Return MyBase.ConvertTo(context, culture, value, destType)
         End If

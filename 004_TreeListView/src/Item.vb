@@ -78,7 +78,7 @@ Public Class Item
 
     Protected Friend Sub HitTest(ByVal e As MouseEventArgs)
         ' Items whose parent node's parent is collapsed ignore clicks.
-        If mParentNode.ParentNode Is Nothing OrElse mParentNode.ParentNode.State = Node.NodeStates.Expanded Then
+        If mParentNode Is Nothing OrElse mParentNode.ParentNode Is Nothing OrElse mParentNode.ParentNode.State = Node.NodeStates.Expanded Then
 
             ' All edges count as inside. For X = 10 and Width = 50, clicks from 10 through 60
             ' hit.

@@ -194,7 +194,7 @@ Public MustInherit Class View
             VScroll.Value = 0
         Else
             VScroll.Top = r.Top + 1
-            VScroll.Left = r.Right - 16 - VScroll.Width
+            VScroll.Left = r.Right - 1 - VScroll.Width
             VScroll.Maximum = TotalHeight
             VScroll.LargeChange = r.Height
             If HScroll.Visible Then
@@ -239,7 +239,9 @@ Public MustInherit Class View
     End Sub
 
     Private Sub DrawBackground(ByVal g As Graphics, ByVal r As Rectangle)
-        g.FillRectangle(New SolidBrush(mBackColor), r)
+        Using b As New SolidBrush(mBackColor)
+            g.FillRectangle(b, r)
+        End Using
     End Sub
 
     Private Sub DrawColumns(ByVal g As Graphics, ByVal r As Rectangle)
@@ -374,9 +376,8 @@ Public MustInherit Class View
             LeftHeld = True
         End If
 
-        ' Together with the hover test, a drag starts only when Y lies between RowHeight and
-        ' HeaderHeight.
-        If e.Y > RowHeight AndAlso ColSizeHover Then
+        ' Together with the hover test, a drag starts only when Y lies within the header.
+        If e.Y <= HeaderHeight AndAlso ColSizeHover Then
             ColSizing = True
             ColStartDrag = e.X
             OrigColWidth = mColumns.Item(TheColumn).Width

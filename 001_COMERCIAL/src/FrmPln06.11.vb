@@ -147,7 +147,7 @@ Partial Public Class FrmPln06
                 dCantidadRes = sc.Eval(valOriginal)
             End If
 
-            Me.iClsManttoTablas.operacion("update estruc_producto set formula='" & idFormula & ":" & val.Replace("'", "''") & "',cantidad=" & dCantidadRes & " where codigo='" & CStr(Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 2, i).Value).Replace("'", "''") & "'")
+            Me.iClsManttoTablas.operacion("update estruc_producto set formula='" & idFormula & ":" & val.Replace("'", "''") & "',cantidad=" & dCantidadRes.ToString(Globalization.CultureInfo.InvariantCulture) & " where codigo='" & CStr(Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 2, i).Value).Replace("'", "''") & "'")
             Dim sCadena As String = idFormula & ":" & val & ":" & iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admproductos"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccodigop01='", "ccodigoproducto='") & Me.dgvValorFormula.Item(0, i).Value & "'", "S") & ":" & CStr(Me.DgvPedidos.CurrentRow.Index + 1) & ":" & CStr(dCantidadRes) & ":" & Me.dgvValorFormula.Item(Me.dgvValorFormula.Columns.Count - 1, i).Value
             Dim iPos As Integer
             Dim bResultado = buscarFormula(sCadena, iPos)

@@ -110,7 +110,7 @@ Partial Public Class FrmPln06
                     End If
 
                     If DgvPedidos.Item(cntProcRutaID, i).Value = "" Then
-                        iClsManttoTablas.operacion("INSERT INTO transacciomovi(iddocto,consec,unidades,precio,costo,codprod,codalm,referen,codclasif,ordprod,idprod,idalm,idunidad,lote,doctoext,series,fechaprod,observmov)VALUES(" & iddocto & "," & (i + 1) * 10000 & "," & CDbl(DgvPedidos.Item(cntCantidad, i).Value) & ",0,0,'" & DgvPedidos.Item(cntProducto, i).Value & "','" & DgvPedidos.Item(cntIdUnidad, i).Value & "','','',''," & idproducto & "," & idalm & "," & idUnidad & ",'','','1','" & fechaprod.ToString("dd/MM/yyyy") & "','" & DgvPedidos.Item(cntObserMov, i).Value & "')")
+                        iClsManttoTablas.operacion("INSERT INTO transacciomovi(iddocto,consec,unidades,precio,costo,codprod,codalm,referen,codclasif,ordprod,idprod,idalm,idunidad,lote,doctoext,series,fechaprod,observmov)VALUES(" & iddocto & "," & (i + 1) * 10000 & "," & CDbl(DgvPedidos.Item(cntCantidad, i).Value).ToString(Globalization.CultureInfo.InvariantCulture) & ",0,0,'" & DgvPedidos.Item(cntProducto, i).Value & "','" & DgvPedidos.Item(cntIdUnidad, i).Value & "','','',''," & idproducto & "," & idalm & "," & idUnidad & ",'','','1','" & fechaprod.ToString("dd/MM/yyyy") & "','" & DgvPedidos.Item(cntObserMov, i).Value & "')")
                         If iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccontrol01", "CCONTROLEXISTENCIA"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admProductos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where cidprodu01=", "where cidproducto=") & idproducto, "I") = 3 Then
                             Dim idMovi As Integer = iClsDevuelveDts.DevuelveValor("max(idmovi)", "transacciomovi", "", "I")
                             If OdbConnection.lstCaracteristicas.Count > 0 Then
@@ -118,7 +118,7 @@ Partial Public Class FrmPln06
                             End If
                         End If
                     Else
-                        iClsManttoTablas.operacion("UPDATE transacciomovi SET codprod='" & DgvPedidos.Item(cntProducto, i).Value & "',codalm='" & DgvPedidos.Item(cntIdUnidad, i).Value & "',unidades=" & DgvPedidos.Item(cntCantidad, i).Value & ",observmov='" & DgvPedidos.Item(cntObserMov, i).Value & "' WHERE idmovi=" & DgvPedidos.Item(cntProcRutaID, i).Value)
+                        iClsManttoTablas.operacion("UPDATE transacciomovi SET codprod='" & DgvPedidos.Item(cntProducto, i).Value & "',codalm='" & DgvPedidos.Item(cntIdUnidad, i).Value & "',unidades=" & CDbl(DgvPedidos.Item(cntCantidad, i).Value).ToString(Globalization.CultureInfo.InvariantCulture) & ",observmov='" & DgvPedidos.Item(cntObserMov, i).Value & "' WHERE idmovi=" & DgvPedidos.Item(cntProcRutaID, i).Value)
                         If iClsDevuelveDts.DevuelveValor(IIf(OdbConnection.sTipoSistema = "AdminPAQ", "ccontro01", "CCONTROLEXISTENCIA"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admProductos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "where cidprodu01=", "where cidproducto=") & idproducto, "I") = 3 Then
                             If OdbConnection.lstCaracteristicas.Count > 0 Then
                                 guardaActualizaCaracteristicas(DgvPedidos.Item(cntProducto, i).Value, DgvPedidos.Item(cntCosto, i).Value)

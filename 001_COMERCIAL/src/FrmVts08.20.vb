@@ -53,11 +53,11 @@ Partial Public Class FrmVts08
                 ' A result of 0 is taken to mean no row exists yet for this key. The new row is
                 ' tagged 'PED'.
                 If iIdUltNumeroMovto = 0 Then
-                    IClsManttoTablas.operacion("insert into tblEstrucCaracteristicas(idcodpad,idprodu01,idcaract01,idcaract02,idcaract03,cantidad,tipo) values('" & iIdUltimoMov & "'," & iProducto & "," & iCaract1 & "," & iCaract2 & "," & iCaract3 & "," & iCantidad & ",'PED')")
+                    IClsManttoTablas.operacion("insert into tblEstrucCaracteristicas(idcodpad,idprodu01,idcaract01,idcaract02,idcaract03,cantidad,tipo) values('" & iIdUltimoMov & "'," & iProducto & "," & iCaract1 & "," & iCaract2 & "," & iCaract3 & "," & iCantidad.ToString(Globalization.CultureInfo.InvariantCulture) & ",'PED')")
                 Else
                     ' Only the characteristic ids and the quantity change. idcodpad, idprodu01 and
                     ' tipo keep their stored values.
-                    IClsManttoTablas.operacion("update tblEstrucCaracteristicas set idcaract01=" & iCaract1 & ",idcaract02=" & iCaract2 & ",idcaract03=" & iCaract3 & ",cantidad=" & iCantidad & "WHERE idvalor=" & iIdUltNumeroMovto)
+                    IClsManttoTablas.operacion("update tblEstrucCaracteristicas set idcaract01=" & iCaract1 & ",idcaract02=" & iCaract2 & ",idcaract03=" & iCaract3 & ",cantidad=" & iCantidad.ToString(Globalization.CultureInfo.InvariantCulture) & " WHERE idvalor=" & iIdUltNumeroMovto)
                 End If
             End If
         Next

@@ -981,20 +981,21 @@ Public Class AlmacenTests
 
     ' Trabajo: Utilerías › Monitor de máximos y mínimos (FrmRpAlm02). MM9560 tiene 3 en el almacén 1 y
     ' mínimo 10: la revisión del timer lo encuentra, intenta el correo (el usuario no tiene correo) y
-    ' habilita "Ver", que abre FrmRpAlm01 con los productos dentro del rango (MM9561: 20 entre 1 y 100).
+    ' habilita "Ver", que abre FrmRpAlm01 con los productos dentro del rango (MM9561: 20 entre 1 y 100;
+    ' MM9562: 20 entre 1 y 30 en el almacén 1 y 60 entre 50 y 200 en el 2, cada almacén con sus límites).
     <Fact>
     Public Sub MonitorDeMaximosYMinimosEncuentraElProductoBajoElMinimo()
         AbreEmpresaDemo()
         Dim borra = Sub()
-                        Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO IN (9560, 9561)")
-                        Sql("DELETE FROM admMaximosMinimos WHERE CIDPRODUCTO IN (9560, 9561)")
-                        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9560, 9561)")
+                        Sql("DELETE FROM admExistenciaCosto WHERE CIDPRODUCTO IN (9560, 9561, 9562)")
+                        Sql("DELETE FROM admMaximosMinimos WHERE CIDPRODUCTO IN (9560, 9561, 9562)")
+                        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9560, 9561, 9562)")
                     End Sub
         borra()
-        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9560, 'MM9560', 'BAJO EL MINIMO'), (9561, 'MM9561', 'DENTRO DEL RANGO')")
-        Sql("INSERT INTO admMaximosMinimos (CIDPRODUCTO, CIDALMACEN, CEXISTENCIAMINBASE, CEXISTENCIAMAXBASE) VALUES (9560, 1, 10, 50), (9561, 1, 1, 100)")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO) VALUES (9560, 'MM9560', 'BAJO EL MINIMO'), (9561, 'MM9561', 'DENTRO DEL RANGO'), (9562, 'MM9562', 'EN DOS ALMACENES')")
+        Sql("INSERT INTO admMaximosMinimos (CIDPRODUCTO, CIDALMACEN, CEXISTENCIAMINBASE, CEXISTENCIAMAXBASE) VALUES (9560, 1, 10, 50), (9561, 1, 1, 100), (9562, 1, 1, 30), (9562, 2, 50, 200)")
         ' ExistenciasAdmin lee las entradas del mes en curso del ejercicio del año (el 1 de la empresa demo).
-        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 9560, 1, 3), (1, 9561, 1, 20)")
+        Sql("INSERT INTO admExistenciaCosto (CIDEJERCICIO, CIDPRODUCTO, CIDALMACEN, CENTRADASPERIODO" & Now.Month & ") VALUES (1, 9560, 1, 3), (1, 9561, 1, 20), (1, 9562, 1, 20), (1, 9562, 2, 60)")
         Dim avisos As New List(Of String), lista As New List(Of String)
         Try
             EnLaOpcion(Of COMERCIAL.FrmRpAlm02)("M85005", avisos, Sub(frm)
@@ -1007,7 +1008,7 @@ Public Class AlmacenTests
                     Llama(frm, "Timer1_Tick", frm, EventArgs.Empty)
                     Espera(Function() frm.lblver.Enabled)
                     Assert.True(frm.lblver.Enabled, String.Join(" | ", avisos))
-                    Assert.Equal("9561,", CStr(Campo(frm, "cadenas")))
+                    Assert.Equal({"9561", "9562", "9562"}, CStr(Campo(frm, "cadenas")).TrimEnd(","c).Split(","c).OrderBy(Function(c) c).ToArray)
                     Dim cierraLista As New Timer With {.Interval = 200}
                     AddHandler cierraLista.Tick, Sub()
                                                      Dim rp As COMERCIAL.FrmRpAlm01 = Application.OpenForms.OfType(Of COMERCIAL.FrmRpAlm01)().FirstOrDefault()
@@ -1028,7 +1029,7 @@ Public Class AlmacenTests
                     CType(Campo(frm, "Timer1"), Timer).Stop()
                 End Try
             End Sub)
-            Assert.Equal({"MM9561|DENTRO DEL RANGO|ALMACEN GENERAL|1|100"}, lista.ToArray)
+            Assert.Equal({"MM9561|DENTRO DEL RANGO|ALMACEN GENERAL|1|100", "MM9562|EN DOS ALMACENES|ALMACEN GENERAL|1|30", "MM9562|EN DOS ALMACENES|ALMACEN PRODUCCION|50|200"}, lista.OrderBy(Function(c) c).ToArray)
             Assert.Empty(avisos)
         Finally
             borra()

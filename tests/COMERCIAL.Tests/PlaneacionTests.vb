@@ -351,6 +351,46 @@ Public Class PlaneacionTests
         BorraOrden(9500)
     End Sub
 
+    ' Orden de producción (FrmPln06) con MP002 ya capturado y un renglón en blanco: la cantidad 4.25 de PT001,
+    ' cuyo molde integrador 9570 lleva MP001 y MP002, pasa a MP002 en su propio renglón y agrega MP001 con el
+    ' almacén y la cantidad de PT001.
+    <Fact>
+    Public Sub MoldeIntegradorPasaLaCantidadAlRenglonDelComponente()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM moldeintegrador WHERE id_molde=9570")
+                        Sql("DELETE FROM moldes_maquina WHERE cve_molde=9570")
+                        Sql("DELETE FROM moldes WHERE id_molde=9570")
+                    End Sub
+        borra()
+        Sql("INSERT INTO moldes (id_molde, cve_molde, nombre, codigo_m, integrador, estado) VALUES (9570, 'M9570', 'MOLDE 9570', 'M9570', 1, 1)")
+        Sql("INSERT INTO moldes_maquina (idprodu01, cve_molde, cve_maq) VALUES (1, 9570, 'MAQ9570')")
+        Sql("INSERT INTO moldeintegrador (idprodu01, id_molde) VALUES (2, 9570), (3, 9570)")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmPln06
+                frm.Show()
+                Llama(frm, "TsbNuevo_Click", frm, EventArgs.Empty)
+                Dim grid As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+                grid.Rows.Clear()
+                grid.Rows.Add("MP002", "MATERIA PRIMA DOS", "2", "1.50", "PIEZA")
+                grid.Rows.Add("PT001", "PRODUCTO TERMINADO UNO", "1", "", "PIEZA")
+                grid.Rows.Add()
+                grid.CurrentCell = grid(3, 1)
+                Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(3, 1))
+                grid(3, 1).Value = "4.25"
+                Llama(frm, "DgvPedidos_CellEndEdit", grid, New DataGridViewCellEventArgs(3, 1))
+                ' Tras los componentes puede quedar otro renglón en blanco, según el orden en que lleguen.
+                Assert.Equal({"MP002|2|4.25", "PT001|1|4.25", "||", "MP001|1|4.25"}, grid.Rows.Cast(Of DataGridViewRow).Take(4).Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(2).Value) & "|" & CStr(r.Cells(3).Value)).ToArray)
+            End Using
+                        End Sub)
+            Assert.Empty(avisos)
+        Finally
+            borra()
+        End Try
+    End Sub
+
 
     ' Eliminar la orden de producción 9560 de la serie B borra las características de sus renglones y
     ' deja las de la orden del mismo folio sin serie.

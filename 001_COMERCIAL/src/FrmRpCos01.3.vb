@@ -11,9 +11,7 @@ Partial Public Class FrmRpCos01
                                    dgvDestino.Item(1, dgvDestino.CurrentRow.Index).Value,
                                    dgvDestino.Item(2, dgvDestino.CurrentRow.Index).Value,
                                    dgvDestino.Item(3, dgvDestino.CurrentRow.Index).Value)
-                ' The grid row index doubles as the table row index, so dtDestino rows must appear
-                ' unsorted in table order.
-                dtDestino.Rows(dgvDestino.CurrentRow.Index).Delete()
+                CType(dgvDestino.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
                 dgvFuente.DataSource = dtOrdProd
                 dgvFuente.Refresh()
             End If

@@ -42,7 +42,7 @@ Public Class FrmRpCos02
     Private Sub btnProdFin_Click(sender As Object, e As EventArgs) Handles btnProdFin.Click
         Dim dtsProductos As DataTable
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-            dtsProductos = ICLSdevuelveDts.DevuelveDTS("folio codigo,IIF(cnombrep01=NULL,nomgtoext,cnombrep01) descripcion,folio identificador", "transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto LEFT JOIN mgw10005 M05 ON (TM.idprod=M05.cidprodu01 and CTIPOPRO01=3) LEFT JOIN tblgextras GE ON (TM.idprod=GE.idgtoext and tipogasto='NOR')", "where concep='CT'", 0).Tables(0)
+            dtsProductos = ICLSdevuelveDts.DevuelveDTS("folio codigo,IIF(ISNULL(cnombrep01),nomgtoext,cnombrep01) descripcion,folio identificador", "transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto LEFT JOIN mgw10005 M05 ON (TM.idprod=M05.cidprodu01 and CTIPOPRO01=3) LEFT JOIN tblgextras GE ON (TM.idprod=GE.idgtoext and tipogasto='NOR')", "where concep='CT'", 0).Tables(0)
         Else
             dtsProductos = ICLSdevuelveDts.DevuelveDTS("folio Codigo,(case when (select CNOMBREPRODUCTO from admProductos where CIDPRODUCTO=idprod and CTIPOPRODUCTO=3) is NULL then  (select nomgtoext from  tblgextras where idgtoext= idprod and tipogasto='NOR') else (select CNOMBREPRODUCTO from admProductos where CIDPRODUCTO=idprod and CTIPOPRODUCTO=3) end ) Descripcion,folio identificador", "transacciodocto TD inner join transacciomovi TM on TD.iddocto=TM.iddocto", "where concep='CT'", 0).Tables(0)
         End If

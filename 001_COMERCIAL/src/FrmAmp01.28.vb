@@ -195,7 +195,7 @@ Partial Public Class FrmAmp01
             Else
                 ' Outside returns, the entered quantity is kept and only reformatted to
                 ' iDecimalesUnidades decimals. For example, 2.5 with 2 decimals becomes "2.50".
-                dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value = FormatNumber(dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value, iDecimalesUnidades)
+                If IsNumeric(dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value) Then dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value = FormatNumber(dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value, iDecimalesUnidades)
             End If
 
         End If

@@ -319,8 +319,7 @@ Partial Public Class FrmApt01
 
     Private Sub dgvCapas_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvCapas.CellEndEdit
         If e.ColumnIndex = 5 Then
-            ' FormatNumber throws if the edited value is not numeric.
-            dgvCapas(e.ColumnIndex, e.RowIndex).Value = FormatNumber(dgvCapas(e.ColumnIndex, e.RowIndex).Value, OdbConnection.iDecimalesUnidades)
+            If IsNumeric(dgvCapas(e.ColumnIndex, e.RowIndex).Value) Then dgvCapas(e.ColumnIndex, e.RowIndex).Value = FormatNumber(dgvCapas(e.ColumnIndex, e.RowIndex).Value, OdbConnection.iDecimalesUnidades)
         End If
     End Sub
 

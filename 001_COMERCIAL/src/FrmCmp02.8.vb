@@ -167,7 +167,7 @@ Partial Public Class FrmCmp02
         If e.ColumnIndex = cSugerido.Index Then
             ' Digit grouping is turned off so the formatted text can still be read back by CDbl
             ' when the purchase lines are built.
-            dgvResumen(e.ColumnIndex, e.RowIndex).Value = FormatNumber(dgvResumen(e.ColumnIndex, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False)
+            If IsNumeric(dgvResumen(e.ColumnIndex, e.RowIndex).Value) Then dgvResumen(e.ColumnIndex, e.RowIndex).Value = FormatNumber(dgvResumen(e.ColumnIndex, e.RowIndex).Value, OdbConnection.iDecimalesUnidades, TriState.False, TriState.True, TriState.False)
         End If
     End Sub
 

@@ -277,6 +277,33 @@ Public Class CostosTests
         Assert.Contains("operación: Elimina, con los valores: G9703,GAS PRUEBA,5103,2103,", nuevas(0))
     End Sub
 
+    ' Trabajo (FrmCos13): en el grid de montos se borra el monto del gasto G9704 o se teclea texto y
+    ' se sale de la celda: la forma no se cae y el monto guardado del mes sigue siendo 75.5.
+    <Fact>
+    Public Sub MontoBorradoOConTextoEnElGridNoTumbaLaForma()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = 'G9704')")
+        Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9704'")
+        Sql("INSERT INTO tblgextras (codgtoext, nomgtoext, iunigtoext, tipogasto, ctacargo, ctaabono, tipo) VALUES ('G9704', 'RENTA PRUEBA', 0, 'GIF', '5104', '2104', 'F')")
+        Sql("INSERT INTO tblmonext (monto, fecha, idgtoext, monto1) SELECT 75.5, @p0, idgtoext, 80 FROM tblgextras WHERE codgtoext = 'G9704'", Now.Date)
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos13
+                            frm.sTipoGasto = "GIF"
+                            frm.Show()
+                            Dim fila As Integer = frm.dgvMontos.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "G9704").Index
+                            For Each valor As Object In {DBNull.Value, "abc"}
+                                frm.dgvMontos.Item(4, fila).Value = valor
+                                Llama(frm, "dgvMontos_CellEndEdit", frm.dgvMontos, New DataGridViewCellEventArgs(4, fila))
+                            Next
+                        End Using
+                    End Sub)
+        Assert.Empty(avisos)
+        Assert.Equal(75.5D, CDec(Sql("SELECT m.monto FROM tblgextras g INNER JOIN tblmonext m ON m.idgtoext = g.idgtoext WHERE g.codgtoext = 'G9704'")(0)(0)))
+        Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext = 'G9704')")
+        Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9704'")
+    End Sub
+
     ' Trabajo: reporte "Prorrateo por orden" (FrmRpCos02), por folio del prorrateo CT 9701,
     ' Aceptar: el grid lleva el renglón prorrateado y el subtotal (cantidad × (nuevo − anterior)).
     <Fact>
@@ -945,6 +972,41 @@ Public Class CostosTests
         Assert.Empty(avisos)
         Assert.Equal({7D, 14D}, Sql("SELECT costoper3 FROM tblcostoclasif WHERE idproducto IN (9750, 86210) AND anioperiod = 2030 ORDER BY idproducto").Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray())
         BorraCostoClasif()
+    End Sub
+
+    ' Trabajo (FrmCos12): con costos ya capturados (un renglón de otro producto), la captura de
+    ' productos nuevos lista MP9750 bajo CL9751 con su id (9750) en la columna 0, no su código;
+    ' Aceptar guarda su costo 4 de marzo de 2030 con ese id.
+    <Fact>
+    Public Sub CapturaDeProductosNuevosGuardaElCostoConSuId()
+        AbreEmpresaDemo()
+        BorraCostoClasif()
+        SiembraProducto(9750, "MP9750", "MATERIA CLASIFICADA")
+        Sql("UPDATE admProductos SET CIDVALORCLASIFICACION4 = 9751 WHERE CIDPRODUCTO = 9750")
+        Sql("INSERT INTO admClasificacionesValores (CIDVALORCLASIFICACION, CIDCLASIFICACION, CCODIGOVALORCLASIFICACION, CVALORCLASIFICACION) VALUES (9751, 28, 'CL9751', 'CLASIF 9751')")
+        Sql("UPDATE tblconfiguraciontk SET valor=3, descrip='nivel' WHERE ident=71 AND ctipodoc=102")
+        Sql("UPDATE tblconfiguraciontk SET valor=99, descrip='MP-9751-2_' WHERE ident=72 AND ctipodoc=102")
+        Sql("INSERT INTO tblcostoclasif (idproducto, idvalorcla, anioperiod) VALUES (9749, 9751, 2029)")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                            Using t As Timer = CierraAvisos(avisos), frm As New FrmCos12
+                                frm.Show()
+                                frm.nudAnio.Value = 2030
+                                frm.cmbMes.SelectedIndex = 2
+                                Assert.Equal("MP9750", frm.dgvMp.Item(1, 1).Value)
+                                Assert.Equal("9750", frm.dgvMp.Item(0, 1).Value)
+                                frm.dgvMp.Item(2, 1).Value = "4"
+                                frm.tsbAceptarSerieDev.PerformClick()
+                                Assert.Equal("Costos iniciales guardados", frm.LblInfo.Text)
+                            End Using
+                        End Sub)
+            Assert.Empty(avisos)
+            Assert.Equal({4D}, Sql("SELECT costoper3 FROM tblcostoclasif WHERE idproducto = 9750 AND idvalorcla = 9751 AND anioperiod = 2030").Rows.Cast(Of DataRow).Select(Function(f) CDec(f(0))).ToArray())
+        Finally
+            Sql("DELETE FROM tblcostoclasif WHERE idproducto = 9749")
+            BorraCostoClasif()
+        End Try
     End Sub
 
     ' Trabajo (FrmCos12, Dist. de Gastos): el servicio 9752 con factor lista su código y su id en

@@ -510,4 +510,73 @@ Public Class ReportesTests
             BorraOrdenes()
         End Try
     End Sub
+
+    ' Trabajo: Entregas por Órdenes de producción (FrmRpCos01). Por fechas, febrero de 2033, con la
+    ' orden OP 99 del 10/02/2033, la OP 100 de abril y sin órdenes de consumo (P): el reporte lista 99 y
+    ' su total (antes no se armaba filtro y salían todas). Por folios, de 99->OP a 100->OP: lista las
+    ' dos (antes "99" > "100" como texto invertía el rango y no salía nada). La forma no se arma aquí
+    ' (runtime de protección): Aceptar corre sobre una instancia sin diseño con lo que lee.
+    <Fact>
+    Public Sub EntregasPorFechasYPorFoliosListanLasOrdenesDelRango()
+        AbreEmpresaDemo()
+        BorraEntregas()
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, cantidad, reservado, ent_prod, bactiva) VALUES (99, '', 'OP', '', '0', 'PT001', 1, 1, 5, 0, 3, 1), (100, '', 'OP', '', '0', 'PT001', 1, 1, 7, 0, 2, 1)")
+        Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 99, '', '10/02/2033', 'OP'), ('OP', 100, '', '10/04/2033', 'OP')")
+        Try
+            Dim frm As FrmRpCos01 = EntregasSinDiseno()
+            frm.rdbFecha = New RadioButton With {.Checked = True}
+            Assert.Equal({"99->OP", ""}, OrdenesDelReporte(frm))
+            Assert.Equal("Total", frm.dgvReporte.Item(2, 1).Value)
+            frm = EntregasSinDiseno()
+            frm.rdbFolio = New RadioButton With {.Checked = True}
+            frm.chkInactivas = New CheckBox
+            frm.cmbFolioInicio = New ComboBox With {.Text = "99->OP"}
+            frm.cmbFolioFin = New ComboBox With {.Text = "100->OP"}
+            Assert.Equal({"99->OP", "100->OP", ""}, OrdenesDelReporte(frm))
+        Finally
+            BorraEntregas()
+        End Try
+    End Sub
+
+    ' FrmRpCos01 sin diseño con lo que Aceptar lee para el reporte de entregas (sin modo elegido).
+    Private Shared Function EntregasSinDiseno() As FrmRpCos01
+        Dim frm As FrmRpCos01 = SinDiseno(Of FrmRpCos01)()
+        Asigna(frm, "iCLSdevuelveDts", New CLSdevuelveDts)
+        Asigna(frm, "sIdConcep", 2)
+        Dim carga As Reflection.FieldInfo = GetType(FrmRpCos01).GetField("CLSCanvasCarga", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        carga.SetValue(frm, Activator.CreateInstance(carga.FieldType, True))
+        frm.rdbFolio = New RadioButton
+        frm.rdbFecha = New RadioButton
+        frm.rdbLibre = New RadioButton
+        frm.rdbPromedio = New RadioButton With {.Checked = True}
+        frm.rdbEstandar = New RadioButton
+        frm.rdbUltimoCosto = New RadioButton
+        frm.rdbCostoMovimiento = New RadioButton
+        frm.rdbCostoSistema = New RadioButton
+        frm.dtpFechaI = New DateTimePicker With {.Value = New Date(2033, 2, 1)}
+        frm.dtpFechaF = New DateTimePicker With {.Value = New Date(2033, 2, 28)}
+        frm.lblTitulo = New Label With {.Text = "Entregas por Órdenes de producción"}
+        frm.dgvReporte = New DataGridView With {.AllowUserToAddRows = False}
+        For i As Integer = 1 To 22
+            Dim columna As New DataGridViewTextBoxColumn With {.Name = "C" & i.ToString("00")}
+            GetType(FrmRpCos01).GetProperty(columna.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(frm, columna)
+            frm.dgvReporte.Columns.Add(columna)
+        Next
+        Return frm
+    End Function
+
+    ' Aceptar sin avisos; la orden (columna 0) de cada renglón del reporte.
+    Private Shared Function OrdenesDelReporte(frm As FrmRpCos01) As String()
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            Llama(frm, "tsbAceptarMovEnl_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Empty(avisos)
+        Return frm.dgvReporte.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
+    End Function
+
+    Private Shared Sub BorraEntregas()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (99, 100) AND tipodoc='OP'")
+        Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio IN (99, 100)")
+    End Sub
 End Class

@@ -20,8 +20,7 @@ Partial Public Class FrmRptIng24
             dgvDestino.Rows.Add(New Object() {
                     dgvFuente.Item(0, i).Value,
                     dgvFuente.Item(1, i).Value,
-                    dgvFuente.Item(2, i).Value,
-                    dgvFuente.Item(3, i).Value
+                    dgvFuente.Item(2, i).Value
                     })
         Next
         ' Cleared only after the loop because removing rows inside it would shift the indexes the

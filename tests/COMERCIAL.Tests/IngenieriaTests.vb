@@ -964,6 +964,14 @@ Public Class IngenieriaTests
                         frm.Show()
                     End Using
                     Using CierraAvisos(avisos)
+                        ' Pasar todas y regresarlas, y la elegida ida y vuelta, deja cada renglón como estaba
+                        ' (antes Agregar todo leía una cuarta columna y Regresar revolvía orden e identificador).
+                        Llama(frm, "btnAgregaTodo_Click", frm, EventArgs.Empty)
+                        Llama(frm, "btnRegresaTodo_Click", frm, EventArgs.Empty)
+                        Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9674")
+                        Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                        Elige(CType(Campo(frm, "dgvDestino"), DataGridView), "9674")
+                        Llama(frm, "btnRegresaUno_Click", frm, EventArgs.Empty)
                         Elige(CType(Campo(frm, "dgvFuente"), DataGridView), "9674")
                         Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
                         CType(Campo(frm, "rdbLibre"), RadioButton).Checked = True

@@ -579,4 +579,33 @@ Public Class ReportesTests
         Sql("DELETE FROM planea_produccion WHERE orden IN (99, 100) AND tipodoc='OP'")
         Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio IN (99, 100)")
     End Sub
+
+    ' Trabajo: Kárdex Global (FrmRptIng22) por rango de lotes productivos cuyos Id tienen distinto
+    ' número de cifras (99999 y 100000): el final no es menor al inicial, así que no avisa y el reporte
+    ' puede correr (antes comparaba los Id como texto, "100000" < "99999", y avisaba).
+    <Fact>
+    Public Sub KardexGlobalPorLotesDeIdDeDistintasCifrasNoAvisa()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblMovExt WHERE Id IN (99999, 100000)")
+        Sql("INSERT INTO tblMovExt (Id, ciddocumen, cidmovimie, loteop, loteprod, lotecom) VALUES (99999, 0, 0, '', 'L99999', 'C99999'), (100000, 0, 0, '', 'L100000', 'C100000')")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptIng22
+                frm.Show()
+                CType(Campo(frm, "chkLoteProd"), CheckBox).Checked = True
+                Using EligeEnBusqueda("L99999", avisos)
+                    Llama(frm, "btnLoteProdIni_Click", frm, EventArgs.Empty)
+                End Using
+                Using EligeEnBusqueda("L100000", avisos)
+                    Llama(frm, "btnLoteProdFin_Click", frm, EventArgs.Empty)
+                End Using
+                frm.Hide()
+                Assert.Empty(avisos)
+                Assert.Equal("", CType(Campo(frm, "LblInfo"), Label).Text)
+                Assert.Equal(0, CInt(Campo(frm, "incidencia")))
+            End Using
+        Finally
+            Sql("DELETE FROM tblMovExt WHERE Id IN (99999, 100000)")
+        End Try
+    End Sub
 End Class

@@ -251,36 +251,51 @@ Public Class ReportesTests
         End Try
     End Sub
 
-    ' Trabajo: Cierre de órdenes por recosteo (frmRptCopper), plantilla 1-OP CINTAS de las dos
-    ' órdenes: la plantilla se abre, la primera orden llena su hoja y la otra una hoja nueva, con
-    ' las cantidades 10 y 6.
+    ' Trabajo: Cierre de órdenes por recosteo (frmRptCopper) de las dos órdenes, con la plantilla 1-OP
+    ' CINTAS y con 3.-TREFILADO GRUESO (aquí hecha de la de cintas, que es la única que viene): la
+    ' plantilla se abre, la primera orden llena su hoja y la otra una hoja nueva, con las cantidades 10 y
+    ' 6 (en F4 y en P11; antes, con trefilado, la segunda escribía sobre la plantilla y la hoja nueva
+    ' quedaba vacía).
     <Fact>
     Public Sub CierrePorRecosteoLlenaLaPlantillaPorOrden()
         AbreEmpresaDemo()
         Dim idents As Integer() = SiembraOrdenes()
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9564, 9565)")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CFOLIO, CIDDOCUMENTODE, CIDCLIENTEPROVEEDOR, CRAZONSOCIAL) VALUES (9564, 9564, 2, 1, 'CLIENTE DEMO SA DE CV'), (9565, 9565, 2, 1, 'CLIENTE DEMO SA DE CV')")
+        Dim plantilla As String = IO.Path.Combine("CompacWAdmin", "ReportesExcel", "3.-TREFILADO GRUESO.xlsx")
+        Using xl As New ClosedXML.Excel.XLWorkbook(IO.Path.Combine("CompacWAdmin", "ReportesExcel", "1-OP CINTAS.xlsx"))
+            xl.Worksheet("1-OP CINTAS").Name = "3.-TREFILADO GRUESO"
+            xl.SaveAs(plantilla)
+        End Using
         Dim avisos As New List(Of String)
-        Dim inicio As Date = Now.AddSeconds(-1)
         Try
-            Using t As Timer = CierraAvisos(avisos), frm As New frmRptCopper
-                frm.Show()
-                Espera(Function() frm.cmbOpInicio.Items.Count > 0 AndAlso frm.cmbProdIni.Items.Count > 0)
-                frm.cmbOpInicio.SelectedValue = idents(0)
-                frm.cmbOpFin.SelectedValue = idents(1)
-                frm.cmbProcesoIni.SelectedValue = 9569
-                frm.cmbProcesoFin.SelectedValue = 9569
-                frm.cmbProdIni.SelectedValue = 1
-                frm.cmbProdFin.SelectedValue = 1
-                Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
-                frm.Hide()
-                Assert.Empty(avisos)
-            End Using
-            Dim libro = LibrosDesde(inicio).Single(Function(l) l.Worksheets.Contains("1-OP CINTAS"))
-            Assert.Equal({10.0, 6.0}, libro.Worksheets.Select(Function(h) h.Cell("F4").GetDouble()).OrderByDescending(Function(n) n))
-            Assert.Equal("Fecha:", libro.Worksheet("1-OP CINTAS").Cell("A3").GetString())
+            For Each archivo In {Tuple.Create("1-OP CINTAS", "F4"), Tuple.Create("3.-TREFILADO GRUESO", "P11")}
+                Dim inicio As Date = Now.AddSeconds(-1)
+                Using t As Timer = CierraAvisos(avisos), frm As New frmRptCopper
+                    frm.Show()
+                    Espera(Function() frm.cmbOpInicio.Items.Count > 0 AndAlso frm.cmbProdIni.Items.Count > 0)
+                    frm.cmbOpInicio.SelectedValue = idents(0)
+                    frm.cmbOpFin.SelectedValue = idents(1)
+                    frm.cmbProcesoIni.SelectedValue = 9569
+                    frm.cmbProcesoFin.SelectedValue = 9569
+                    frm.cmbProdIni.SelectedValue = 1
+                    frm.cmbProdFin.SelectedValue = 1
+                    frm.cmbArchivo.SelectedItem = archivo.Item1
+                    Llama(frm, "tsbNuevo_Click", frm, EventArgs.Empty)
+                    frm.Hide()
+                    Assert.Empty(avisos)
+                End Using
+                Dim libro = LibrosDesde(inicio).Single(Function(l) l.Worksheets.Contains(archivo.Item1))
+                Assert.Equal({10.0, 6.0}, libro.Worksheets.Select(Function(h) h.Cell(archivo.Item2).GetDouble()).OrderByDescending(Function(n) n))
+                Assert.Equal("Fecha:", libro.Worksheet(archivo.Item1).Cell("A3").GetString())
+            Next
         Finally
+            IO.File.Delete(plantilla)
+            Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO IN (9564, 9565)")
             BorraOrdenes()
         End Try
     End Sub
+
     ' Trabajo: Prorrateo por orden (FrmRpCos02) por folio: el libro se escribe y no sale "Error al
     ' tratar de exportar a MS Excel" (antes tomaba el 0 de ExportarGridAExcel por falla).
     <Fact>

@@ -493,6 +493,32 @@ Public Class CostosTests
         End Using
     End Sub
 
+    ' Trabajo (Simulador): la resina con control por capas (9) toma el costo de su capa (6) y el pigmento
+    ' con factor de conversión 2 cuesta cantidad por costo por factor: Calcular 100 da 52.5 x 6 = 315 y
+    ' 21 x 10 x 2 = 420.
+    <Fact>
+    Public Sub SimuladorCuestaLaCapaYElFactorDeConversion()
+        AbreEmpresaDemo()
+        SiembraEstructura()
+        Sql("UPDATE admProductos SET CCONTROLEXISTENCIA = 9 WHERE CIDPRODUCTO = 9745")
+        Sql("INSERT INTO admCapasProducto (CIDCAPA, CIDPRODUCTO, CIDALMACEN, CFECHA, CCOSTO, CEXISTENCIA, CTIPOCAPA) VALUES (9745, 9745, 1, '2020-01-02', 6, 10, 1)")
+        Sql("INSERT INTO unidad_conversion (cidprodu01, codigop, nombrep, uenom, uanom, factconv, uidestruc, uidadmin) VALUES (9747, 'MP9747', 'PIGMENTO 9747', 'KG', 'GR', 2, 0, 0)")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmCos01
+                NuevoConProducto(frm, "PT9744")
+                frm.txtCantidad.Text = "100"
+                frm.TsbCalcular.PerformClick()
+                Assert.Equal(315.0, CDbl(Renglon(frm.dgvMateriaPrima, "MP9745").Cells(5).Value))
+                Assert.Equal(420.0, CDbl(Renglon(frm.dgvMateriaPrima, "MP9747").Cells(5).Value))
+            End Using
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM admCapasProducto WHERE CIDCAPA = 9745; DELETE FROM unidad_conversion WHERE codigop = 'MP9747'")
+            BorraEstructura()
+        End Try
+    End Sub
+
     ' Trabajo (Simulador): la luz del centro CC9744 queda en el proceso P9748 del inserto SE9748 (50 por
     ' hora), tras el P9744 del producto (100 por hora) sin costo: Calcular 100 da 2 horas a 45, 90 sobre
     ' los 620 directos, con la producción por hora del proceso que tiene el costo.

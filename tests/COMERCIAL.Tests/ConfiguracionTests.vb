@@ -353,6 +353,8 @@ Public Class ConfiguracionTests
             usados.CurrentCell = usados.Rows(0).Cells(0)
             Llama(frm, "Button2_Click", frm, EventArgs.Empty)
             Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+            ' Guardado, las flechas de orden se apagan con las listas.
+            Assert.Equal({False, False}, {CType(Campo(frm, "Button1"), Button).Enabled, CType(Campo(frm, "Button2"), Button).Enabled})
             Dim dt As DataTable = Sql("SELECT idmenu, idc FROM tksmenu WHERE edom = 1 ORDER BY idc")
             Assert.Equal({"30:1", "31:2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
             Dim aem As New ClsAEM With {.StrRutaDatos = principal.PRutaEmpresa}

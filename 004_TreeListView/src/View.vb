@@ -216,7 +216,7 @@ Public MustInherit Class View
             HScroll.Hide()
             HScroll.Value = 0
         Else
-            HScroll.Top = r.Bottom - 17 - HScroll.Height
+            HScroll.Top = r.Bottom - 1 - HScroll.Height
             HScroll.Left = r.Left + 1
             HScroll.Maximum = TotalWidth
             HScroll.LargeChange = r.Width

@@ -9,6 +9,9 @@ Public Class TreeListViewTests
         Public Sub Clic(ByVal x As Integer, ByVal y As Integer)
             OnMouseDown(New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
         End Sub
+        Public Sub Mueve(ByVal x As Integer, ByVal y As Integer)
+            OnMouseMove(New MouseEventArgs(MouseButtons.None, 0, x, y, 0))
+        End Sub
         Public ReadOnly Property Alto() As Integer
             Get
                 Return RowHeight
@@ -76,6 +79,19 @@ Public Class TreeListViewTests
         ' A second click toggles it off again.
         v.Clic(160, yFila2)
         Assert.Empty(v.SelectedItems)
+    End Sub
+
+    <Fact>
+    Public Sub ArrastrarElDivisorEnLoAltoDelEncabezadoCambiaElAncho()
+        Dim v As New Vista()
+        v.Size = New Drawing.Size(300, 200)
+        v.Columns.Add("Nombre", 120)
+        v.Columns.Add("Cantidad", 80)
+        ' The divider of the first column sits at x = 121; y = 3 is near the top of the header.
+        v.Mueve(121, 3)
+        v.Clic(121, 3)
+        v.Mueve(151, 3)
+        Assert.Equal(150, v.Columns(0).Width)
     End Sub
 
 End Class

@@ -110,6 +110,7 @@ Public Class PedidosPendientesTests
         If sinOpcion44 Then Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (44, 0, 'Validar fechas', 0, 102)")
         Dim avisos As New List(Of String)
         Dim columnas As String = "", total As String = ""
+        Dim digito As New KeyPressEventArgs("3"c)
         Dim dialogo As New Timer With {.Interval = 300}
         AddHandler dialogo.Tick, Sub()
                                      Dim f As Frmvts09 = Application.OpenForms.OfType(Of Frmvts09).FirstOrDefault()
@@ -122,6 +123,7 @@ Public Class PedidosPendientesTests
                                      Array.Sort(titulos, 1, titulos.Length - 2)
                                      columnas = String.Join(",", titulos)
                                      g(0, 0).Value = "Producto"
+                                     Llama(f, "Valid", g, digito)
                                      For Each valor In {Tuple.Create("ROJO", "3"), Tuple.Create("AZUL", "2")}
                                          Dim columna As Integer = g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.HeaderText = valor.Item1).Index
                                          g(columna, 0).Value = valor.Item2
@@ -146,6 +148,8 @@ Public Class PedidosPendientesTests
                 Assert.True(avisos.Count = 0, String.Join("|", avisos))
                 Assert.Equal("COLOR9230,AZUL,ROJO,Total", columnas)
                 Assert.Equal("5", total.Split("."c)(0))
+                ' la primera cifra tecleada en una celda se acepta
+                Assert.False(digito.Handled)
             End Using
         Finally
             dialogo.Dispose()

@@ -29,6 +29,36 @@ Public Class VentasTests
         frm.Close()
         Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=@p0 AND CIDPRODU01=@p1", 1, 1)
     End Sub
+
+    ' Con un producto recién agregado (MP001, sin guardar), Eliminar sobre el renglón guardado (MP002) lo
+    ' quita de LISTA_v2 y deja el agregado en la lista.
+    <Fact>
+    Public Sub EliminarQuitaElRenglonGuardadoYDejaElAgregado()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=@p0", 1)
+        Sql("INSERT INTO LISTA_v2 (CIDCLIEN01, CIDPRODU01, descuento, CLIENTEPRO, CARTA_A) VALUES (1, 3, 12.5, '', 0)")
+        Dim frm As New FrmVts05
+        frm.Show()
+        Pausa(1)
+        CType(Campo(frm, "txtCCliente"), TextBox).Text = "C001"
+        Llama(frm, "txtCCliente_LostFocus", frm, EventArgs.Empty)
+        CType(Campo(frm, "txtCProducto"), TextBox).Text = "MP001"
+        Llama(frm, "txtCProducto_LostFocus", frm, EventArgs.Empty)
+        CType(Campo(frm, "txtDescuento"), TextBox).Text = "150"
+        Llama(frm, "tstAgregar_Click", frm, EventArgs.Empty)
+        Dim lista As DataGridView = CType(Campo(frm, "dgvListaClien"), DataGridView)
+        lista.CurrentCell = lista.Rows(0).Cells("CCODIGOP01")
+        Assert.Equal("MP002", CStr(lista.CurrentCell.Value).Trim)
+        Dim avisos As New List(Of String)
+        Using si As Timer = ContestaSi(avisos)
+            Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+        End Using
+        Assert.Equal(0, Sql("SELECT descuento FROM LISTA_v2 WHERE CIDCLIEN01=@p0 AND CIDPRODU01=@p1", 1, 3).Rows.Count)
+        Assert.Equal({"MP001"}, lista.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("CCODIGOP01").Value).Trim).ToArray())
+        frm.Close()
+        Sql("DELETE FROM LISTA_v2 WHERE CIDCLIEN01=@p0", 1)
+    End Sub
+
     <Fact>
     Public Sub FacturacionAbreConElTituloEnLaEtiquetaUnica()
         AbreEmpresaDemo()
@@ -427,10 +457,14 @@ Public Class VentasTests
 
     ' El pedido de 10 piezas se reparte en dos entregas (4 y 6) con "Crear Entrega Parcial" y "Guardar Entregas";
     ' una de 2.5 creada entre ambas se quita con "Eliminar Entrega Parcial" y no vuelve con la siguiente.
+    ' Luego se elige otro pedido (9411), de 7.05 piezas: muestra por surtir 7.050, con sus centésimas en el
+    ' lugar de las centésimas.
     <Fact>
     Public Sub EntregasParcialesDelPedidoSeGuardanEnLaBitacora()
         AbreEmpresaDemo()
         SiembraPedido(9401)
+        SiembraPedido(9411)
+        Sql("UPDATE admMovimientos SET CUNIDADES=7.05, CUNIDADESPENDIENTES=7.05 WHERE CIDMOVIMIENTO=@p0", 9411)
         Dim avisos As New List(Of String)
         Dim t As Timer = CierraAvisos(avisos)
         Try
@@ -450,6 +484,8 @@ Public Class VentasTests
                             Llama(frm, "tstGuardarCambiosEP_Click", frm, EventArgs.Empty)
                             Espera(Function() Not CType(Campo(frm, "BackgroundWorker5"), ComponentModel.BackgroundWorker).IsBusy)
                             Assert.Equal("Proceso terminado... Puede continuar", CType(Campo(frm, "lblMensajes"), Label).Text)
+                            EligePedido(frm, 9411)
+                            Assert.Equal("7.050", CType(Campo(frm, "txtDCantSur"), TextBox).Text)
                             frm.Close()
                         End Sub)
             Assert.Empty(avisos)
@@ -463,6 +499,7 @@ Public Class VentasTests
         Finally
             t.Stop()
             BorraPedido(9401)
+            BorraPedido(9411)
         End Try
     End Sub
 

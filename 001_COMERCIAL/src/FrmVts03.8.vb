@@ -206,6 +206,7 @@ Partial Public Class FrmVts03
             datCargados = 1
 
         Catch ex As Exception
+            CreaConnection(rutactual, sTipoSistema)
             MessageBox.Show(ex.Message)
         End Try
     End Sub

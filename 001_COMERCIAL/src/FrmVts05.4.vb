@@ -196,6 +196,7 @@ Partial Public Class FrmVts05
         Catch ex As Exception
             ' An exception stops the loop at the failing statement. Statements already sent are
             ' not reverted by this method.
+            Call OdbConnection.CreaConnection(rutactual, OdbConnection.sTipoSistema)
             MessageBox.Show(ex.Message)
             Call ICLSLlenaControl.BloqueaControl(Me, False)
             Call ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, ex.Message, 2)

@@ -76,7 +76,8 @@ Partial Public Class FrmVts03
             dttTodosDatos = DtsConsultas.Tables(0)
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            ' The error is reported by RunWorkerCompleted on the UI thread.
+            Throw
         End Try
     End Sub
 

@@ -263,6 +263,11 @@ Partial Public Class FrmVts03
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+            ICLSLlenaControl.BloqueaControl(Me, 0)
+            Exit Sub
+        End If
         Call CargarPedidos()
 
         If pnlMensaje = 1 Then

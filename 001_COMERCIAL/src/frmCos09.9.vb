@@ -138,9 +138,9 @@ Partial Public Class frmCos09
 
                 End If
 
-                ' The guard avoids setting SelectedIndex to 0 on an empty list, which would throw.
+                ' The guard avoids setting SelectedIndex on an empty list, which would throw.
                 If ltbFuente.Items.Count > 0 Then
-                    ltbFuente.SelectedIndex = 0
+                    ltbFuente.SelectedIndex = index
                 End If
 
 
@@ -194,7 +194,7 @@ Partial Public Class frmCos09
                 End If
 
                 If ltbDestino.Items.Count > 0 Then
-                    ltbDestino.SelectedIndex = 0
+                    ltbDestino.SelectedIndex = index
                 End If
             End If
         Catch ex As Exception

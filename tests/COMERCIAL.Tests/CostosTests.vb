@@ -1169,4 +1169,34 @@ Public Class CostosTests
         Sql("DELETE FROM admProductos WHERE CIDPRODUCTO = 9750")
     End Sub
 
+    ' Cierre de orden de producción por recosteo (frmCos09; no se arma aquí, runtime de protección): la carga,
+    ' sobre una instancia sin diseño, lista en Folio inicial todas las órdenes abiertas, la última también,
+    ' y propone la primera.
+    <Fact>
+    Public Sub CierrePorRecosteoListaTodasLasOrdenesAbiertas()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (99761, 99762)")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, orden, folio, seriedoc, tipodoc, seccion, bcierrecos) VALUES ('0', 'O99761', 1, 99761, 'A01', '', 'OP', 1, 0), ('0', 'O99762', 1, 99762, 'B01', 'Z', 'OP', 1, 0)")
+        Try
+            Dim frm As frmCos09 = SinDiseno(Of frmCos09)()
+            Asigna(frm, "iCLSdevuelveDts", New CLSdevuelveDts)
+            frm.cmbFolioInicio = New ComboBox
+            frm.cmbFolioFin = New ComboBox
+            frm.lsbFuente = New ListBox
+            frm.lsbDestino = New ListBox
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Llama(frm, "llenarFiltros")
+            End Using
+            Assert.Empty(avisos)
+            Dim folios As List(Of String) = frm.cmbFolioInicio.Items.Cast(Of Object).Select(Function(o) o.ToString).ToList()
+            Assert.Contains("99761A01->OP", folios)
+            Assert.Contains("99762B01->OP_Z", folios)
+            Assert.Equal(folios(0), frm.cmbFolioInicio.Text)
+            Assert.Equal(folios.Count, frm.lsbFuente.Items.Count)
+        Finally
+            Sql("DELETE FROM planea_produccion WHERE orden IN (99761, 99762)")
+        End Try
+    End Sub
+
 End Class

@@ -363,6 +363,37 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' El cliente sin domicilio de cliente (catálogo 1): su único domicilio fiscal con ese número es de otro
+    ' catálogo (2). Guardar da de alta la factura y aun así marca la partida del embarque y descuenta el pedido.
+    <Fact>
+    Public Sub FacturaDeClienteSinDomicilioDeClienteMarcaElEmbarque()
+        AbreEmpresaDemo()
+        SiembraEmbarque(9203)
+        Sql("UPDATE admDomicilios SET CTIPOCATALOGO=2 WHERE CNOMBRECALLE=@p0", "Calle 9203")
+        Dim noFolio As Object = Sql("SELECT CNOFOLIO FROM admConceptos WHERE CIDCONCEPTODOCUMENTO=4").Rows(0)(0)
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of FrmVts07)("M50005", avisos, Sub(frm)
+                    Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
+                    Pausa(1)
+                    Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
+                    dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9203").Cells("Column4").Value = True
+                    Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                    Pausa(3)
+                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    Pausa(1)
+                End Sub)
+            End Sub)
+            Assert.Contains("El registro se grabo correctamente", avisos)
+            Assert.NotEqual(0, CInt(Sql("SELECT movfinal FROM Mov_embarque WHERE folio=@p0", 9203).Rows(0)(0)))
+            Assert.Equal(0, CInt(Sql("SELECT CUNIDADESPENDIENTES FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9203).Rows(0)(0)))
+        Finally
+            BorraEmbarque(9203)
+            Sql("UPDATE admConceptos SET CNOFOLIO=@p0 WHERE CIDCONCEPTODOCUMENTO=4", noFolio)
+        End Try
+    End Sub
+
     ' Desde el menú (Elaboración de Remisiones) la forma lista los conceptos del documento modelo 6 (Remisión),
     ' arma la remisión del embarque con el folio siguiente de ese concepto y Guardar la da de alta en el host
     ' con el cliente y el precio de la partida.

@@ -30,10 +30,12 @@ Partial Public Class frmCos09
                     End If
 
                 Else
+                    Dim conseriFin As String = ""
+                    If cmbFolioFin.Text.Contains("_") Then conseriFin = "+'_'+seriedoc"
                     Dim sPadre As String = "0"
-                    If OdbConnection.sTipoSistema = "AdminPAQ" Then sPadre = ".T."
+                    If OdbConnection.sTipoSistema = "AdminPAQ" Then sPadre = ".F."
                     cFolio_inicio = iCLSdevuelveDts.DevuelveValor("ident", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc" + conseri + "))='" + cmbFolioInicio.Text.Trim + "' AND padre='0' and bcierrecos=" + sPadre, "S").Trim
-                    cFolio_fin = iCLSdevuelveDts.DevuelveValor("ident", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc" + conseri + "))='" + cmbFolioFin.Text.Trim + "' AND padre='0' and bcierrecos=" + sPadre, "S").Trim
+                    cFolio_fin = iCLSdevuelveDts.DevuelveValor("ident", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden,50)+folio))+'->'+RTRIM(LTRIM(tipodoc" + conseriFin + "))='" + cmbFolioFin.Text.Trim + "' AND padre='0' and bcierrecos=" + sPadre, "S").Trim
                     cWhere = "WHERE seccion=1 AND padre='0' and ident>=" + cFolio_inicio + " and ident<=" + cFolio_fin
                 End If
             ElseIf rdbFecha.Checked Then

@@ -203,7 +203,7 @@ Partial Public Class FrmCmp01
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                     IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & Folio & "," & icontms & "," & fechaexp.ToString("{^yyyy/MM/dd}") & ",0," & dfecha.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
                                 Else
-                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & Folio & "," & icontms & ",'" & fechaexp.ToString("yyyy/MM/dd") & "',0,'" & dfecha.ToString("yyyy/MM/dd") & "',0,0)")
+                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & Folio & "," & icontms & ",'" & fechaexp.ToString("yyyyMMdd") & "',0,'" & dfecha.ToString("yyyyMMdd") & "',0,0)")
                                 End If
                             End If
 

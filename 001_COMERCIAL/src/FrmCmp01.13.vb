@@ -76,7 +76,7 @@ Partial Public Class FrmCmp01
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio & "," & pidtMov & "," & ("" & fechita.ToString("{^yyyy/MM/dd}") & "") & ",0," & fecha_server.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
                             Else
-                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio & "," & pidtMov & "," & ("'" & fechita.ToString("yyyy/MM/dd") & "'") & ",0," & ("'" & fecha_server.ToString("yyyy/MM/dd") & "'") & ",0,0)")
+                                IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & folio & "," & pidtMov & "," & ("'" & fechita.ToString("yyyyMMdd") & "'") & ",0," & ("'" & fecha_server.ToString("yyyyMMdd") & "'") & ",0,0)")
                             End If
                         End If
 

@@ -709,4 +709,73 @@ Public Class VentasTests
         Assert.Equal("KM 12.5 Nave 7", New CLSdevuelveDts().DevuelveValor("CNUMEROEXTERIOR", "admDomicilios",
                      "WHERE CNOMBRECALLE='Av. Vallarta' AND CIDCATALOGO=1 ORDER BY CIDDIRECCION DESC"))
     End Sub
+
+    ' FrmVts08 no se arma en Mono: una instancia sin diseño con sus ayudantes de datos y los controles nombrados.
+    Private Shared Function Vts08SinDiseno(ParamArray controles As String()) As FrmVts08
+        Dim frm As FrmVts08 = SinDiseno(Of FrmVts08)()
+        Asigna(frm, "IClsDevuelveDts", New CLSdevuelveDts)
+        Asigna(frm, "IClsManttoTablas", New ClsManttoTablas)
+        For Each nombre As String In controles
+            Dim p As PropertyInfo = GetType(FrmVts08).GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+            p.SetValue(frm, Activator.CreateInstance(p.PropertyType))
+        Next
+        Return frm
+    End Function
+
+    ' Pedidos (FrmVts08), botón de la dirección fiscal: la dirección fiscal del cliente en admDomicilios
+    ' llena calle, número exterior, colonia y municipio.
+    <Fact>
+    Public Sub DireccionFiscalDelClienteSeCargaEnElPedido()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM admDomicilios WHERE CIDCATALOGO=@p0 AND CTIPOCATALOGO=1", 9431)
+        Sql("INSERT INTO admDomicilios (CIDDIRECCION, CIDCATALOGO, CTIPOCATALOGO, CTIPODIRECCION, CNOMBRECALLE, CNUMEROEXTERIOR, CCOLONIA, CMUNICIPIO) " &
+            "VALUES (@p0, @p0, 1, 0, 'Av. Juarez', '12', 'Centro', 'Zapopan')", 9431)
+        Try
+            Dim cajas As String() = {"txtCalle", "txtNumInt", "txtNumExt", "txtColonia", "txtCp", "txtMunip", "txtCiudad", "txtedo", "txtpais", "txtTel1", "txtTel2", "txtTel3", "txtTel4", "txtPag", "txtCorreo"}
+            Dim frm As FrmVts08 = Vts08SinDiseno(cajas)
+            Asigna(frm, "idCliente", "9431")
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Llama(frm, "ToolStripButton10_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.Empty(avisos)
+            Assert.Equal({"Av. Juarez", "12", "Centro", "Zapopan"}, {"txtCalle", "txtNumExt", "txtColonia", "txtMunip"}.Select(Function(c) CType(Campo(frm, c), TextBox).Text).ToArray())
+        Finally
+            Sql("DELETE FROM admDomicilios WHERE CIDCATALOGO=@p0 AND CTIPOCATALOGO=1", 9431)
+        End Try
+    End Sub
+
+    ' Pedidos (FrmVts08), guardar los cambios de un pedido (gravarMov): el impuesto por omisión de la
+    ' empresa queda en 0 mientras se graban las partidas; una partida con la cantidad en blanco corta el
+    ' guardado con un error y el impuesto vuelve a su valor.
+    <Fact>
+    Public Sub ImpuestoDeLaEmpresaVuelveTrasUnErrorAlGuardarElPedido()
+        AbreEmpresaDemo()
+        SiembraPedido(9432)
+        Dim antes As Object = Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0)
+        Sql("UPDATE admParametros SET CIMPUESTO1=16")
+        Dim sdk As New ClsFuncionesSDK
+        sdk.iniciaSDK()
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno("txtFolio", "txtCodAgente", "txtConcepto", "DgvPedidos", "CidMov", "Ccodigo", "Cfechaext", "Ccantidad")
+            Asigna(frm, "iva", 16.0)
+            Asigna(frm, "sSerie", "")
+            CType(Campo(frm, "txtFolio"), TextBox).Text = "9432"
+            CType(Campo(frm, "txtConcepto"), TextBox).Text = "2"
+            Dim grid As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+            For Each columna As String In {"CidMov", "Ccodigo", "Cfechaext", "Ccantidad"}
+                grid.Columns.Add(CType(Campo(frm, columna), DataGridViewColumn))
+            Next
+            grid.Rows.Add("9432", "PT001", Today.AddDays(10), "")
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Assert.Throws(Of TargetInvocationException)(Sub() Llama(frm, "gravarMov", 9432))
+            End Using
+            Assert.Equal(16.0, CDbl(Sql("SELECT CIMPUESTO1 FROM admParametros").Rows(0)(0)))
+        Finally
+            sdk.terminaSDK()
+            Sql("UPDATE admParametros SET CIMPUESTO1=@p0", antes)
+            BorraPedido(9432)
+        End Try
+    End Sub
 End Class

@@ -27,11 +27,11 @@ Partial Public Class FrmVts08
         For rowF = 0 To DgvPedidos.RowCount - 1
             If DgvPedidos("Ccodigo", rowF).Value <> "" Then
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    Cproducto = IClsDevuelveDts.DevuelveValor("Cidprodu01", "Mgw10005", "WHERE Ccodigop01='" & DgvPedidos.Item(Ccodigo.Index, rowF).Value & "' AND Ctipopro01=1", "S")
+                    Cproducto = IClsDevuelveDts.DevuelveValor("Cidprodu01", "Mgw10005", "WHERE Ccodigop01='" & CStr(DgvPedidos.Item(Ccodigo.Index, rowF).Value).Replace("'", "''") & "' AND Ctipopro01=1", "S")
                 ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                    Cproducto = IClsDevuelveDts.DevuelveValor("CIDPRODUCTO", "admProductos", "WHERE CCODIGOPRODUCTO='" & DgvPedidos.Item(Ccodigo.Index, rowF).Value & "' AND CTIPOPRODUCTO=1", "S")
+                    Cproducto = IClsDevuelveDts.DevuelveValor("CIDPRODUCTO", "admProductos", "WHERE CCODIGOPRODUCTO='" & CStr(DgvPedidos.Item(Ccodigo.Index, rowF).Value).Replace("'", "''") & "' AND CTIPOPRODUCTO=1", "S")
                 Else
-                    Cproducto = IClsDevuelveDts.DevuelveValor("ProductID", "orgProduct", "WHERE ProductKey='" & DgvPedidos.Item(Ccodigo.Index, rowF).Value & "' AND ProductTypeID = 2", "S")
+                    Cproducto = IClsDevuelveDts.DevuelveValor("ProductID", "orgProduct", "WHERE ProductKey='" & CStr(DgvPedidos.Item(Ccodigo.Index, rowF).Value).Replace("'", "''") & "' AND ProductTypeID = 2", "S")
                 End If
 
                 If Cproducto <> "NULL" Then
@@ -144,7 +144,7 @@ Partial Public Class FrmVts08
                 End If
             Next
 
-            If band1 = 2 Then
+            If band1 = 2 Or band1 = 3 Then
                 MsgBox("Los siguientes productos no tienen existencias:" & Chr(13) & Msg1, MsgBoxStyle.OkOnly)
                 exisProd = band1
             End If
@@ -172,9 +172,9 @@ Partial Public Class FrmVts08
         If estado = 0 Then
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                estadoP = IClsDevuelveDts.DevuelveValor("Cfolio", "Mgw10008", "WHERE cidconce01=2 and Cfolio=" & txtFolio.Text, "S").Trim
+                estadoP = IClsDevuelveDts.DevuelveValor("Cfolio", "Mgw10008", "WHERE cidconce01=2 and Cfolio=" & Val(txtFolio.Text), "S").Trim
             Else
-                estadoP = IClsDevuelveDts.DevuelveValor("Cfolio", "admDocumentos", "WHERE CIDCONCEPTODOCUMENTO=2 and Cfolio=" & txtFolio.Text, "S").Trim
+                estadoP = IClsDevuelveDts.DevuelveValor("Cfolio", "admDocumentos", "WHERE CIDCONCEPTODOCUMENTO=2 and Cfolio=" & Val(txtFolio.Text), "S").Trim
             End If
 
             If estadoP = "NULL" Then
@@ -200,6 +200,7 @@ Partial Public Class FrmVts08
                         lbytError = SDK_ADMW.fBuscaDocumento(LlaveDocto)
                         If lbytError = SDK_ADMW.MSG_BUSCA_REGISTRO Then
                             SDK_ADMW.fBorraDocumento()
+                            IClsManttoTablas.operacion("DELETE FROM tblFormulaDocto WHERE folio=" & Val(txtFolio.Text) & " AND tipo='P' and serie='" & serie.Replace("'", "''") & "'")
                         Else
                             Funciones_Globales.MensajeError(lbytError)
                         End If
@@ -216,7 +217,6 @@ Partial Public Class FrmVts08
 
                         botones(False, True, True, False, True, True, False, False)
                         DgvPedidos.Rows.Add()
-                        IClsManttoTablas.operacion("DELETE FROM tblFormulaDocto WHERE folio=" & txtFolio.Text & " AND tipo='P' and serie='" & Txtserie.Text & "'")
                     Else
                         txtPwd.Text = ""
                     End If

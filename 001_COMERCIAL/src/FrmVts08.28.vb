@@ -85,9 +85,9 @@ Partial Public Class FrmVts08
             For rowF = 0 To DgvPedidos.RowCount - 1
                 If DgvPedidos("Ccodigo", rowF).Value <> "" Then
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        Cproducto = IClsDevuelveDts.DevuelveValor("Cidprodu01", "Mgw10005", "WHERE Ccodigop01='" & DgvPedidos.Item(Ccodigo.Index, rowF).Value & "' AND Ctipopro01=1", "S")
+                        Cproducto = IClsDevuelveDts.DevuelveValor("Cidprodu01", "Mgw10005", "WHERE Ccodigop01='" & CStr(DgvPedidos.Item(Ccodigo.Index, rowF).Value).Replace("'", "''") & "' AND Ctipopro01=1", "S")
                     Else
-                        Cproducto = IClsDevuelveDts.DevuelveValor("CIDPRODUCTO", "admProductos", "WHERE CCODIGOPRODUCTO='" & DgvPedidos.Item(Ccodigo.Index, rowF).Value & "' AND CTIPOPRODUCTO=1", "S")
+                        Cproducto = IClsDevuelveDts.DevuelveValor("CIDPRODUCTO", "admProductos", "WHERE CCODIGOPRODUCTO='" & CStr(DgvPedidos.Item(Ccodigo.Index, rowF).Value).Replace("'", "''") & "' AND CTIPOPRODUCTO=1", "S")
                     End If
 
                     If Cproducto <> "NULL" Then

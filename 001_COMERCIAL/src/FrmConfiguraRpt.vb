@@ -444,10 +444,12 @@ Public Class FrmConfiguraRpt
             NAox = "HojaEmbarque" & Now.Day & "-" & Now.Month & "-" & Now.Year
 
             'Guardar el libro
+            xlAplicacion.DisplayAlerts = False
             xlLibro.SaveAs("C:\ReportesProduccion\" & NAox & ".xlsx")
             ' The PDF is written from the same workbook after the save. OpenAfterPublish is False,
             ' so the PDF is not opened.
             xlLibro.ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, "C:\ReportesProduccion\" & NAox & ".pdf", Excel.XlFixedFormatQuality.xlQualityStandard, True, False, , , False)
+            xlAplicacion.DisplayAlerts = True
 
             ' The Excel instance is not closed here. It is left visible so the user can see the
             ' workbook. Setting the variables to Nothing only drops this method's references.

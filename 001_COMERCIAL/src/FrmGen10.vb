@@ -618,8 +618,10 @@ Public Partial Class FrmGen10
                 ' "PedidosPendientes5-3-" followed by the year.
                 Dim nombre As String = "PedidosPendientes" & DateTime.Now.Day & "-" & DateTime.Now.Month & "-" & DateTime.Now.Year
                 '/// lo Guarda con un nombre #, si quieres que se guárde en un lugar diferente cambia la Ruta ('C:\') 
+                Ob_Excel.DisplayAlerts = False
                 libroTrabajo.SaveAs("C:\ReportesProduccion\" & nombre & ".xlsx")
                 libroTrabajo.ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, "C:\ReportesProduccion\" & nombre & ".pdf", Excel.XlFixedFormatQuality.xlQualityStandard, IncludeDocProperties:=True, IgnorePrintAreas:=False, OpenAfterPublish:=False)
+                Ob_Excel.DisplayAlerts = True
                 ' Excel is shown only after both files are written, and it stays open for the
                 ' user.
                 Ob_Excel.Application.Visible = True '// lo hace Visible. 

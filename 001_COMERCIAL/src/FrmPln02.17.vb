@@ -247,10 +247,12 @@ Partial Public Class FrmPln02
 
             ' The folder is not created here. If it is missing, SaveAs throws and the Catch
             ' reports it.
+            ObjApp.DisplayAlerts = False
             objLibro.SaveAs("C:\ReportesProduccion\" & sNombreDir & ".xlsx")
             ' OpenAfterPublish opens the PDF in the system's default viewer as soon as it is
             ' written.
             objLibro.ExportAsFixedFormat(Type:=Excel.XlFixedFormatType.xlTypePDF, Filename:="C:\ReportesProduccion\" & sNombreDir & ".pdf", Quality:=Excel.XlFixedFormatQuality.xlQualityStandard, IncludeDocProperties:=True, IgnorePrintAreas:=False, OpenAfterPublish:=True)
+            ObjApp.DisplayAlerts = True
 
             ' Excel is shown only after both files exist and is left running for the user.
             ' Clearing the variables below does not close it.

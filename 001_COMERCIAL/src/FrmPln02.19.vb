@@ -94,10 +94,12 @@ Partial Public Class FrmPln02
             Num = ("etiquetaProducto" & "1" & CStr(DateAndTime.Now.Day) & "-" & CStr(DateAndTime.Now.Month) & "-" & CStr(DateAndTime.Now.Year))
             ' The folder must already exist, or SaveAs throws and the error goes to the Catch
             ' block.
+            aplicacionExcel.DisplayAlerts = False
             libroExcel.SaveAs("C:\ReportesProduccion\" & Num & ".xlsx")
             ' The arguments after the quality are IncludeDocProperties False, IgnorePrintAreas
             ' True and OpenAfterPublish False.
             libroExcel.ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, "C:\ReportesProduccion\" & Num & ".pdf", Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, False, True, , , False)
+            aplicacionExcel.DisplayAlerts = True
 
             ' Excel is left running and visible so the user can review or print the label. Only
             ' the local references are released.
@@ -191,10 +193,12 @@ Partial Public Class FrmPln02
             hojaExcel.PageSetup.FitToPagesTall = 1
 
             Num = ("etiquetaProducto" & "2" & CStr(DateAndTime.Now.Day) & "-" & CStr(DateAndTime.Now.Month) & "-" & CStr(DateAndTime.Now.Year))
+            aplicacionExcel.DisplayAlerts = False
             libroExcel.SaveAs("C:\ReportesProduccion\" & Num & ".xlsx")
             ' Unlike layout 1, IgnorePrintAreas is False here, so any print area on the sheet
             ' limits the PDF.
             libroExcel.ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, "C:\ReportesProduccion\" & Num & ".pdf", Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, False, False, , , False)
+            aplicacionExcel.DisplayAlerts = True
 
             aplicacionExcel.Application.Visible = True
             hojaExcel = Nothing

@@ -778,4 +778,65 @@ Public Class VentasTests
             BorraPedido(9432)
         End Try
     End Sub
+
+    ' Pedidos (FrmVts08; no se arma en Mono: instancia sin diseño con sus columnas, ocultas y editables
+    ' como las deja el diseño): un concepto que pide editables (4) el precio, el comisionista, los textos 1
+    ' y 3, la fecha extra y el importe 2, y de sólo lectura el neto (5) y la referencia (3), deja así esas
+    ' columnas del renglón.
+    <Fact>
+    Public Sub PedidoMuestraLasColumnasComoLasPideSuConcepto()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM admConceptos WHERE CIDCONCEPTODOCUMENTO = 9581")
+        Sql("INSERT INTO admConceptos (CIDCONCEPTODOCUMENTO, CCODIGOCONCEPTO, CUSAPRECIO, CUSANETO, CUSAREFERENCIA, CUSACOMVTA, CUSATEXTOEXTRA1, CUSATEXTOEXTRA3, CUSAFECHAEXTRA, CUSAIMPORTEEXTRA2) " &
+            "VALUES (9581, '9581', 4, 5, 3, 4, 4, 4, 4, 4)")
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno()
+            Asigna(frm, "iIdConcep", 9581)
+            Dim columnas As New Dictionary(Of String, DataGridViewColumn)
+            For Each nombre As String In {"Cnombre", "Calmacen", "Cexistencias", "Cprecio", "Cneto", "Ctotal", "CReferencia", "CcomVenta", "Ctexto1", "Ctexto2", "Ctexto3", "Cfechaext",
+                                          "Cimporte1", "Cimporte2", "Cimporte3", "Cimporte4", "Csegcont", "Cobserv", "Cdescuento2", "Cdescuento1", "CporcenIva", "CIva", "Ccantidad", "Cunidad"}
+                columnas(nombre) = New DataGridViewTextBoxColumn With {.Name = nombre, .Visible = False}
+                GetType(FrmVts08).GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, columnas(nombre))
+            Next
+            Llama(frm, "inicializaConcepto")
+            For Each nombre As String In {"Cprecio", "CcomVenta", "Ctexto1", "Ctexto3", "Cfechaext", "Cimporte2"}
+                Assert.True(columnas(nombre).Visible AndAlso Not columnas(nombre).ReadOnly, nombre & " no quedó visible y editable")
+            Next
+            For Each nombre As String In {"Cneto", "CReferencia"}
+                Assert.True(columnas(nombre).Visible AndAlso columnas(nombre).ReadOnly, nombre & " no quedó visible y de sólo lectura")
+            Next
+        Finally
+            Sql("DELETE FROM admConceptos WHERE CIDCONCEPTODOCUMENTO = 9581")
+        End Try
+    End Sub
+
+    ' Pedidos (FrmVts08, instancia sin diseño), al mandar a producir un pedido de cliente de stock con 3
+    ' días requeridos (configuración 14): un renglón sin fecha de cliente seguido de uno con fecha a 30
+    ' días se avisa y detiene el envío (fechacli = 1).
+    <Fact>
+    Public Sub PedidoConUnRenglonSinFechaDeClienteNoSeManda()
+        AbreEmpresaDemo()
+        Dim config As DataTable = Sql("SELECT valor, validar FROM tblconfiguraciontk WHERE ident = 14")
+        Sql("UPDATE tblconfiguraciontk SET valor = 3, validar = 1 WHERE ident = 14")
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno("Ccodigo", "Cnombre", "Cfechaext")
+            Asigna(frm, "ICLSLlenaControl", New CLSLlenaControl)
+            Asigna(frm, "varClienteStock", CByte(1))
+            frm.DgvPedidos = New DataGridView With {.AllowUserToAddRows = False}
+            frm.DgvPedidos.Columns.AddRange(frm.Ccodigo, frm.Cnombre, frm.Cfechaext)
+            frm.DgvPedidos.Rows.Add("PT001", "PRODUCTO TERMINADO UNO", "")
+            frm.DgvPedidos.Rows.Add("PT002", "PRODUCTO TERMINADO DOS", FormatDateTime(Today.AddDays(30), DateFormat.ShortDate))
+            Dim avisos As New List(Of String)
+            Dim resultado As Byte
+            Using CierraAvisos(avisos)
+                resultado = CByte(Llama(frm, "fechacli"))
+            End Using
+            Assert.Equal(1, CInt(resultado))
+            Assert.Contains(avisos, Function(a) a.Contains("no tienen fecha de cliente") AndAlso a.Contains("PT001"))
+        Finally
+            For Each r As DataRow In config.Rows
+                Sql("UPDATE tblconfiguraciontk SET valor = @p0, validar = @p1 WHERE ident = 14", r("valor"), r("validar"))
+            Next
+        End Try
+    End Sub
 End Class

@@ -83,7 +83,7 @@ Partial Public Class FrmVts08
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                     IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & txtFolio.Text & "," & DgvPedidos.Item(CidMov.Index, i).Value & "," & FechaEx.ToString("{^yyyy/MM/dd}") & ",0," & FechaEx.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
                                 Else
-                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & txtFolio.Text & "," & DgvPedidos.Item(CidMov.Index, i).Value & ",'" & FechaEx.ToString("yyyy/MM/dd") & "',0,'" & FechaEx.ToString("yyyy/MM/dd") & "',0,0)")
+                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & txtFolio.Text & "," & DgvPedidos.Item(CidMov.Index, i).Value & ",'" & FechaEx.ToString("yyyyMMdd") & "',0,'" & FechaEx.ToString("yyyyMMdd") & "',0,0)")
                                 End If
                             End If
                         End If

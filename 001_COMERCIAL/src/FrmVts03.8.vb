@@ -33,7 +33,7 @@ Partial Public Class FrmVts03
                     If sTipoSistema <> "AdminPAQ" Then
                         ClsFuncionesTK.ConsultaParametros("UPDATE admDocumentos SET CTEXTOEXTRA1 = @p0, COBSERVACIONES = @p1 WHERE CIDDOCUMENTO = @p2", txtPPCliente.Text, txtPObserva.Text, CDec(strCPRODUC15))
                     Else
-                        ICLSManttoTablas.operacion("UPDATE MGW10008 SET CTEXTOEX01 = " & TextoSql(txtPPCliente.Text) & ", COBSERVA01 = " & TextoSql(txtPObserva.Text) & " " &
+                        ICLSManttoTablas.operacion("UPDATE MGW10008 SET CTEXTOEX01 = " & LiteralCadena(txtPPCliente.Text) & ", COBSERVA01 = " & LiteralCadena(txtPObserva.Text) & " " &
                                                    "WHERE CIDDOCUM01 = " & strCPRODUC15)
                     End If
 
@@ -67,7 +67,7 @@ Partial Public Class FrmVts03
                     If sTipoSistema <> "AdminPAQ" Then
                         ClsFuncionesTK.ConsultaParametros("UPDATE admMovimientos SET COBSERVAMOV = @p0 WHERE CIDMOVIMIENTO = @p1", txtDObserva.Text, CDec(idMovimG))
                     Else
-                        ICLSManttoTablas.operacion("UPDATE MGW10010 SET COBSERVA01 = " & TextoSql(txtDObserva.Text) & " " &
+                        ICLSManttoTablas.operacion("UPDATE MGW10010 SET COBSERVA01 = " & LiteralCadena(txtDObserva.Text) & " " &
                                                    "WHERE CIDMOVIM01 = " & idMovimG)
                     End If
 
@@ -160,7 +160,7 @@ Partial Public Class FrmVts03
                                     ClsFuncionesTK.ConsultaParametros("UPDATE admMovimientos SET CFECHAEXTRA = @p0, COBSERVAMOV = @p1 WHERE CIDMOVIMIENTO = @p2", datFechaEntregaN, Trim$(txtDObserva.Text), CDec(idMovimG))
                                     ClsFuncionesTK.ConsultaParametros("UPDATE PLANEA_PRODUCCION SET CFECHAEX01 = @p0 WHERE CIDMOVIM01 = @p1", datFechaEntregaN, CDec(idMovimG))
                                 Else
-                                    ICLSManttoTablas.operacion("UPDATE MGW10010 SET CFECHAEX01 = {^" & datFechaEntregaN.ToString("yyyy/MM/dd") & "}, COBSERVA01 = " & TextoSql(Trim$(txtDObserva.Text)) & " WHERE CIDMOVIM01 = " & idMovimG)
+                                    ICLSManttoTablas.operacion("UPDATE MGW10010 SET CFECHAEX01 = {^" & datFechaEntregaN.ToString("yyyy/MM/dd") & "}, COBSERVA01 = " & LiteralCadena(Trim$(txtDObserva.Text)) & " WHERE CIDMOVIM01 = " & idMovimG)
 
                                     ICLSManttoTablas.operacion("UPDATE PLANEA_PRODUCCION SET CFECHAEX01 = {^" & datFechaEntregaN.ToString("yyyy/MM/dd") & "} WHERE CIDMOVIM01 = " & idMovimG)
                                 End If
@@ -216,10 +216,6 @@ Partial Public Class FrmVts03
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         System.Threading.Thread.Sleep(1600)
     End Sub
-
-    Private Function TextoSql(ByVal s As String) As String
-        Return "'" & s.Replace("'", "'+CHR(39)+'") & "'"
-    End Function
 
 #End Region
 

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Xunit
 
-' Almacén (issue 9): reglas de las formas de distribución de inventario.
+' Almacén: reglas de las formas de distribución de inventario.
 Public Class AlmacenTests
     ' FrmAlm07 habilita sus partes por el menú ya ajustado a los permisos del usuario: una opción
     ' deshabilitada niega el acceso (1), una habilitada o ausente lo deja (0).

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Xunit
 Imports COMERCIAL
 
-' Compras y embarques (issue 13): unidades de embarque (FrmEmb03), "Ver embarques" de la hoja de
+' Compras y embarques: unidades de embarque (FrmEmb03), "Ver embarques" de la hoja de
 ' embarque (FrmEmb01 → FrmEmb02) y la órden de compra desde el MRP (FrmCmp01), contra la empresa
 ' demo del SQL Server suplente.
 Public Class ComprasEmbarquesTests

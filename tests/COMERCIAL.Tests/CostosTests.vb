@@ -1,7 +1,7 @@
 Imports Xunit
 Imports COMERCIAL
 
-' Costos (issue 12): costo estándar de materia prima (FrmCos02, botón del Simulador), exportación
+' Costos: costo estándar de materia prima (FrmCos02, botón del Simulador), exportación
 ' de un grid de FrmCos08 a un libro por ClsAutomatizacionOffice y la importación de costos
 ' iniciales de FrmCos12, contra la empresa demo del SQL Server suplente.
 Public Class CostosTests

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Xunit
 Imports COMERCIAL
 
-' Destajo, cupones y etiquetas (issue 14): calendario de semanas (FrmGen24), actividades
+' Destajo, cupones y etiquetas: calendario de semanas (FrmGen24), actividades
 ' (FrmGen20), asignación de cupones (FrmGen22) y diseño de etiqueta (FrmEti01), contra la empresa
 ' demo del SQL Server suplente.
 Public Class DestajoTests

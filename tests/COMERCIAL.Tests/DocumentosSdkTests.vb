@@ -3,7 +3,7 @@ Imports System.Text
 Imports Xunit
 Imports COMERCIAL
 
-' Documentos por el SDK (issue 7): alta de una Entrada con sus movimientos por
+' Documentos por el SDK: alta de una Entrada con sus movimientos por
 ' ClsFuncionesSDK.documentoAltonivel, como la llaman las formas de almacén, sobre la empresa demo
 ' del SQL Server suplente (stubs/sqlserver, start.sh) y el SDK suplente (stubs/hostsdk); y la
 ' revisión que hace CLSMovimiento del documento antes de editar un movimiento.

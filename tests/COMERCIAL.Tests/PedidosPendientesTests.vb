@@ -1,6 +1,6 @@
 Imports Xunit
 
-' Ventas, parte C (issue 8): pedidos pendientes por entregar (FrmGen10) y la captura de
+' Ventas: pedidos pendientes por entregar (FrmGen10) y la captura de
 ' características de un renglón (Frmvts09, abierta desde la orden de producción FrmPln06), contra
 ' la empresa demo del SQL Server suplente. Folios y claves 9230-9299.
 Public Class PedidosPendientesTests

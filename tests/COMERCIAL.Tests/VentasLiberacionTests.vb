@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Xunit
 Imports COMERCIAL
 
-' Ventas, parte B (issue 8): liberación de crédito en Tesorería (FrmTes01), cierre de pedidos
+' Ventas: liberación de crédito en Tesorería (FrmTes01), cierre de pedidos
 ' (FrmVts02) y validación de pedidos (FrmUti03), contra la empresa demo del SQL Server suplente.
 ' Folios y claves 9300-9399.
 Public Class VentasLiberacionTests

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Xunit
 Imports COMERCIAL
 
-' Ventas (issue 8): lista de precios con % de ajuste (FrmVts05), facturas / remisiones (FrmVts07 y su
+' Ventas: lista de precios con % de ajuste (FrmVts05), facturas / remisiones (FrmVts07 y su
 ' confirmación FrmVts10), tesorería (FrmTes01) y pedidos (FrmVts08, que no abre aquí), contra la
 ' empresa demo del SQL Server suplente.
 Public Class VentasTests

@@ -16,8 +16,8 @@ Partial Public Class FrmVts08
     Public r As New Rectangle
     Private datos As New List(Of ClsCaracteristicas)
     Private LlaveDocto As New SDK_ADMW.tLlaveDocto
-    Private varClienteStock As Byte = CByte(0)
-    Public bTranExisto As Byte = CByte(0)
+    Private varClienteStock As Byte = 0
+    Public bTranExisto As Byte = 0
     Private lstFormulas As New List(Of String)
     Private lstFrmDocto As New List(Of String)
 

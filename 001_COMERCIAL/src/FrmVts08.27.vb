@@ -7,7 +7,7 @@ Partial Public Class FrmVts08
 
 
         Try
-            If TxtCodigo.Text <> "" And DgvPedidos.RowCount > CInt(0) Then
+            If TxtCodigo.Text <> "" And DgvPedidos.RowCount > 0 Then
 
 
                 If DgvPedidos.Rows.Count > 99 Then
@@ -15,7 +15,7 @@ Partial Public Class FrmVts08
                     Exit Sub
                 End If
 
-                If DgvPedidos.RowCount = CInt(1) And DgvPedidos.Item(0, CInt(0)).Value = "" Then
+                If DgvPedidos.RowCount = 1 And DgvPedidos.Item(0, 0).Value = "" Then
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No hay movimientos para enviar a producir", 3)
                     txtPwd.Text = ""
                     picMensajes.Focus()
@@ -49,7 +49,7 @@ Partial Public Class FrmVts08
                     End If
 
                     'Actualiza fecha extra que se inserto para lista de materiales
-                    For i As Integer = 0 To DgvPedidos.RowCount - CInt(1)
+                    For i As Integer = 0 To DgvPedidos.RowCount - 1
                         If DgvPedidos.Item(Ccodigo.Index, i).Value <> "" Then
                             'por si ya cuenta con fecha extra
                             If IClsDevuelveDts.DevuelveValor("Cidmovim01", "fecha_cliente", "WHERE Cidmovim01=" & DgvPedidos.Item(CidMov.Index, i).Value, "S") = "NULL" Then
@@ -104,7 +104,7 @@ Partial Public Class FrmVts08
                         End If
 
                         Dim CadenaF2 As String = Nothing
-                        For i As Integer = 0 To DgvPedidos.RowCount - CInt(2)
+                        For i As Integer = 0 To DgvPedidos.RowCount - 2
                             If DgvPedidos.Item(0, i).Value <> "" Then
                                 Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & Convert.ToString(DgvPedidos.Item(Ccodigo.Index, i).Value).Replace("'", "''") & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1 and padre='0'", "S")
 
@@ -160,7 +160,7 @@ Partial Public Class FrmVts08
                         End If
 
 
-                        For i As Integer = 0 To DgvPedidos.RowCount - CInt(2)
+                        For i As Integer = 0 To DgvPedidos.RowCount - 2
                             If DgvPedidos.Item(0, i).Value <> "" Then
                                 If DgvPedidos.Item(1, i).Value <> "" Then
                                     Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & Convert.ToString(DgvPedidos.Item(Ccodigo.Index, i).Value).Replace("'", "''") & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1  and padre='0'", "S")

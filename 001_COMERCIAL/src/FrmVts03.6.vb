@@ -186,7 +186,7 @@ Partial Public Class FrmVts03
     'ELIMINAR EN GRID
     Private Sub tstEliminarEP_Click(sender As Object, e As EventArgs) Handles tstEliminarEP.Click
 
-        If CType(dgvEntregasP.Rows.Count, Integer) > 0 Then
+        If dgvEntregasP.Rows.Count > 0 Then
             ' Rows whose embarque is not 1 are ignored without any message.
             If Trim(dgvEntregasP.Item("embarque", dgvEntregasP.CurrentCell.RowIndex).Value) = 1 Then
                 Dim fecha As String
@@ -232,7 +232,7 @@ Partial Public Class FrmVts03
                     visibleDTPFecha = 2
                     fechaOriginal = dgvEntregasP.Item(e.ColumnIndex, e.RowIndex).Value
                     If CType(fechaOriginal, Date) > DateAdd("d", 1, ICLSLlenaControl.FechaServer.Date) Then
-                        dtpFechaCam.Visible = CType(1, Boolean)
+                        dtpFechaCam.Visible = True
                         ' MinDate drops to the DateTimePicker minimum before Text is set, so an
                         ' original date earlier than the previous MinDate does not throw. It is
                         ' then raised to the original date, so the delivery can only move later.
@@ -242,7 +242,7 @@ Partial Public Class FrmVts03
                         visibleDTPFecha = 1
                         dtpFechaCam.Select()
                     Else
-                        dtpFechaCam.Visible = CType(0, Boolean)
+                        dtpFechaCam.Visible = False
                     End If
                 End If
             End If
@@ -253,7 +253,7 @@ Partial Public Class FrmVts03
                 If CType(fecha_2, Date) > DateAdd("d", 1, ICLSLlenaControl.FechaServer.Date) Then
                     ' Column 6 opens the picker only for deliveries dated after tomorrow whose
                     ' CANTIDADR is zero.
-                    If CType(Trim(dgvEntregasP.Item("cantidadr", e.RowIndex).Value), Double) = CType(0, Double) Then
+                    If CType(Trim(dgvEntregasP.Item("cantidadr", e.RowIndex).Value), Double) = 0 Then
 
                         ' The 134 to 155 range also falls in the first band. The last If wins and
                         ' places the picker at X + 30.
@@ -285,7 +285,7 @@ Partial Public Class FrmVts03
                             dtpFechaCam.Text = ICLSLlenaControl.FechaServer.Date
                             dtpFechaCam.MinDate = ICLSLlenaControl.FechaServer.Date
                         End If
-                        dtpFechaCam.Visible = CType(1, Boolean)
+                        dtpFechaCam.Visible = True
                         visibleDTPFecha = 0
                         dtpFechaCam.Select()
                     End If
@@ -307,17 +307,17 @@ Partial Public Class FrmVts03
                         ' ReadOnly applies to the whole grid and lasts until the next CellEnter.
                         ' Shipped rows dated after tomorrow are locked here because their dates
                         ' are changed through dtpFechaCam.
-                        dgvEntregasP.ReadOnly = CType(1, Boolean)
+                        dgvEntregasP.ReadOnly = True
                     Else
-                        dgvEntregasP.ReadOnly = CType(0, Boolean)
+                        dgvEntregasP.ReadOnly = False
                     End If
                 Else
                     ' On the date columns, rows whose embarque is not 1 are always read-only.
-                    dgvEntregasP.ReadOnly = CType(1, Boolean)
+                    dgvEntregasP.ReadOnly = True
                 End If
             Else
                 ' Every other column leaves the grid editable.
-                dgvEntregasP.ReadOnly = CType(0, Boolean)
+                dgvEntregasP.ReadOnly = False
             End If
         End If
     End Sub

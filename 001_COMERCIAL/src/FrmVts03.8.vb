@@ -107,20 +107,20 @@ Partial Public Class FrmVts03
                                 Case 1
                                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "El usuario no tiene privilegios para realizar esta acción", 3)
                                     dtpDFechaCliN.Text = txtDFechaCli.Text
-                                    ICLSLlenaControl.BloqueaControl(Me, CByte(0))
+                                    ICLSLlenaControl.BloqueaControl(Me, 0)
                                     mskAcceso.Focus() : Exit Sub
 
                                 Case 2
                                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Contraseña incorrecta", 2)
                                     dtpDFechaCliN.Text = txtDFechaCli.Text
-                                    ICLSLlenaControl.BloqueaControl(Me, CByte(1))
+                                    ICLSLlenaControl.BloqueaControl(Me, 1)
                                     mskAcceso.Focus() : Exit Sub
                             End Select
 
                         Else
                             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Se necesita clave de acceso", 2)
                             dtpDFechaCliN.Text = txtDFechaCli.Text
-                            ICLSLlenaControl.BloqueaControl(Me, CByte(1))
+                            ICLSLlenaControl.BloqueaControl(Me, 1)
                             mskAcceso.Focus() : Exit Sub
                         End If
                     End If
@@ -179,13 +179,13 @@ Partial Public Class FrmVts03
                                 CreaConnection(rutactual, sTipoSistema)
                                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Contraseña incorrecta", 2)
                                 dtpDFechaEN.Text = txtDFechaEnt.Text
-                                ICLSLlenaControl.BloqueaControl(Me, CByte(0))
+                                ICLSLlenaControl.BloqueaControl(Me, 0)
                                 mskAcceso.Focus() : Exit Sub
                             End If
                         Else
                             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Se necesita clave de acceso", 2)
                             dtpDFechaEN.Text = txtDFechaEnt.Text
-                            ICLSLlenaControl.BloqueaControl(Me, CByte(1))
+                            ICLSLlenaControl.BloqueaControl(Me, 1)
                             mskAcceso.Focus() : Exit Sub
                         End If
                     End If
@@ -202,7 +202,7 @@ Partial Public Class FrmVts03
             If bCambio = 0 And bSalir = 0 Then
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 4)
             End If
-            ICLSLlenaControl.BloqueaControl(Me, CByte(0))
+            ICLSLlenaControl.BloqueaControl(Me, 0)
             datCargados = 1
 
         Catch ex As Exception

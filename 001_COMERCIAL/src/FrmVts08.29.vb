@@ -243,7 +243,7 @@ Partial Public Class FrmVts08
     End Sub
 
     Private Sub txtObservDet_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtObservDet.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             pnlObserv.Visible = False
             DgvPedidos.Focus()
         End If

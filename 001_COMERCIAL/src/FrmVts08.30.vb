@@ -73,8 +73,8 @@ Partial Public Class FrmVts08
         txtDivPart.Text = "1"
     End Sub
     Private Sub txtObservDet_KeyUp(sender As Object, e As KeyEventArgs) Handles txtObservDet.KeyUp
-        ' Key code 27 is Escape. Escape stores the note on the current line and closes the panel.
-        If e.KeyCode = 27 Then
+        ' Escape stores the note on the current line and closes the panel.
+        If e.KeyCode = Keys.Escape Then
             Me.DgvPedidos.Item(Cobserv.Index, Me.DgvPedidos.CurrentRow.Index).Value = txtObservDet.Text
             pnlObserv.Visible = False
             Me.DgvPedidos.Focus()

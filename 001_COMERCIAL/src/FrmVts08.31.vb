@@ -141,7 +141,7 @@ Partial Public Class FrmVts08
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Debes selecionar un motivo para la suspención del documento", 3)
                     Exit Sub
                 Else
-                    If MsgBox("Verifica si tu motivo de petición de suspención es el correcto!!", 36, "Solicitud de suspención") = 6 Then
+                    If MsgBox("Verifica si tu motivo de petición de suspención es el correcto!!", 36, "Solicitud de suspención") = MsgBoxResult.Yes Then
                         If Not txtPwd.Text = claveUser Then
                             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Proporcione la contraseña correcta", 5)
                             txtPwd.Text = ""

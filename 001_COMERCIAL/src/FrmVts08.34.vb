@@ -123,9 +123,8 @@ Partial Public Class FrmVts08
             Next
         End If
         If bandera = True Then
-            ' Style 36 is Yes/No with a question icon, and a result of 7 means No, so the close is
-            ' cancelled.
-            If MsgBox("Deseas salir del módulo sin guardar cambios", 36) = 7 Then
+            ' Style 36 is Yes/No with a question icon, and a No answer cancels the close.
+            If MsgBox("Deseas salir del módulo sin guardar cambios", 36) = MsgBoxResult.No Then
                 e.Cancel = True
             Else
                 ' The shared characteristics list is cleared only when leaving is confirmed.

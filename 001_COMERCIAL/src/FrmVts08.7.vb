@@ -40,7 +40,7 @@ Partial Public Class FrmVts08
     ''' </summary>
     Private Sub TxtCodigo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtCodigo.KeyPress, txtCodAgente.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
         End If
     End Sub

@@ -175,9 +175,8 @@ Partial Public Class FrmVts01
                 IClsLlenaControl.Mensaje(LblInfo, picMensajes, "Debe selecionar un motivo para la cancelación del documento", 4)
                 Exit Sub
             End If
-            ' 3 + 256 is Yes/No/Cancel with the second button as default, so pressing Enter does
-            ' not cancel. Only Yes goes on.
-            opc = MsgBox("Deseas cancelar este documento..verifica si tu motivo de cancelación es el correcto!!", 3 + 256)
+            ' The second button is the default, so pressing Enter does not cancel. Only Yes goes on.
+            opc = MsgBox("Deseas cancelar este documento..verifica si tu motivo de cancelación es el correcto!!", MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton2)
             If opc = MsgBoxResult.Yes Then
                 ' Only the stored key is trimmed, so typed spaces make the match fail. The
                 ' password box is enabled only for user level 5.

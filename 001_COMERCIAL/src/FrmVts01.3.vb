@@ -36,11 +36,11 @@ Partial Public Class FrmVts01
             If CBool(IClsDevuelveDts.DevuelveValor("Validar", "tblconfiguraciontk", "WHERE ident = 13", "S")) = True Then
                 If estructura() = 1 Then
                     Dim ban As Byte = 2
-                    Dim cadena As String = "los siguientes productos No cuentan con estructura" & Chr(13)
+                    Dim cadena As String = "los siguientes productos No cuentan con estructura" & ControlChars.Cr
                     Dim prods As String = ""
                     For x = 0 To DgvPedidos.RowCount - 1
                         If arregloEstruct(x).codigo <> "" Then
-                            prods &= Chr(13) & Mid(arregloEstruct(x).codigo & Space(5), 1, 11) & Mid(arregloEstruct(x).descrip & Space(8), 1, 30)
+                            prods &= ControlChars.Cr & Mid(arregloEstruct(x).codigo & Space(5), 1, 11) & Mid(arregloEstruct(x).descrip & Space(8), 1, 30)
                         End If
                     Next
                     cadena = cadena & prods
@@ -58,11 +58,11 @@ Partial Public Class FrmVts01
             Else
                 If estructura() = 1 Then
                     Dim ban As Byte = 1
-                    Dim cadena As String = "los siguientes productos No cuentan con estructura" & Chr(13)
+                    Dim cadena As String = "los siguientes productos No cuentan con estructura" & ControlChars.Cr
                     Dim prods As String = ""
                     For x = 0 To DgvPedidos.RowCount - 1
                         If arregloEstruct(x).codigo <> "" Then
-                            prods &= Chr(13) & Mid(arregloEstruct(x).codigo & Space(5), 1, 11) & Mid(arregloEstruct(x).descrip & Space(8), 1, 30)
+                            prods &= ControlChars.Cr & Mid(arregloEstruct(x).codigo & Space(5), 1, 11) & Mid(arregloEstruct(x).descrip & Space(8), 1, 30)
                         End If
                     Next
                     cadena = cadena & prods
@@ -138,10 +138,10 @@ Partial Public Class FrmVts01
                 Dim cadena As String = "El pedido: " _
                     & TxtNoPedido.Text _
                     & " no se mando a producir, debido a que " _
-                    & Chr(13) _
+                    & ControlChars.Cr _
                     & "el cliente: " _
                     & TxtNombre.Text _
-                    & Chr(13) _
+                    & ControlChars.Cr _
                     & "a excedido su límite de crédito "
                 ban = IClsAutomatizacionOffice.EnvioCorreoElectronico(7, cadena, TxtNoPedido.Text)
                 Select Case ban
@@ -169,9 +169,9 @@ Partial Public Class FrmVts01
                 Dim cadena2 As String = "El pedido: " _
                     & TxtNoPedido.Text _
                     & " se envio al area " _
-                    & Chr(13) _
+                    & ControlChars.Cr _
                     & "de Explosión de materiales" _
-                    & Chr(13) _
+                    & ControlChars.Cr _
                     & "Código" _
                     & Space(14) _
                     & "Descripción" _
@@ -180,7 +180,7 @@ Partial Public Class FrmVts01
 
                 cadena = ""
                 For x = 0 To DgvPedidos.RowCount - 1
-                    cadena &= Chr(13) _
+                    cadena &= ControlChars.Cr _
                         & Mid(Trim(DgvPedidos.Item(0, x).Value) & Space(14), 1, 16) _
                         & Mid(Trim(DgvPedidos.Item(1, x).Value) & Space(41), 1, 25) _
                         & Space(23) _

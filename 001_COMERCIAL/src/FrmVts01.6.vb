@@ -34,7 +34,7 @@ Partial Public Class FrmVts01
 
                         If importe <> CDbl(DgvPedidos.Rows(r).Cells("Enviada").Value) Then
                             bnd = 5
-                            mensaje = mensaje & DgvPedidos.Rows(r).Cells("Producto").Value & " " & DgvPedidos.Rows(r).Cells("ID").Value & " Está diferente al precio Permitido " & " El precio para esté cliente: " & importe & Chr(13)
+                            mensaje = mensaje & DgvPedidos.Rows(r).Cells("Producto").Value & " " & DgvPedidos.Rows(r).Cells("ID").Value & " Está diferente al precio Permitido " & " El precio para esté cliente: " & importe & ControlChars.Cr
                         End If
 
                     End If
@@ -79,22 +79,22 @@ Partial Public Class FrmVts01
                 End If
 
                 If precioLista = Nothing Then
-                    cadena = cadena & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
+                    cadena = cadena & Me.DgvPedidos.Item("Column2", n).Value & ControlChars.Cr
                 End If
 
                 If precioLista <> Me.DgvPedidos.Item("Column4", n).Value Then
-                    cadena2 = cadena2 & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
+                    cadena2 = cadena2 & Me.DgvPedidos.Item("Column2", n).Value & ControlChars.Cr
                 End If
 
             Next
 
             If cadena <> "" Then
-                MsgBox("Los siguentes productos no tienen precios en AdminPaq: " & Chr(13) & cadena)
+                MsgBox("Los siguentes productos no tienen precios en AdminPaq: " & ControlChars.Cr & cadena)
                 bnd = 1
             End If
 
             If cadena2 <> "" Then
-                MsgBox("Los siguientes productos son diferentes a la lista de precio de AdminPaq" & Chr(13) & cadena2)
+                MsgBox("Los siguientes productos son diferentes a la lista de precio de AdminPaq" & ControlChars.Cr & cadena2)
                 bnd = 0
             End If
 
@@ -194,18 +194,18 @@ Partial Public Class FrmVts01
                 Dim n3 As Integer = Math.Floor(n2)
                 Dim n4 As Double = (n2 - n3)
                 If n4 <> 0 Then
-                    msg = msg & fact & Me.DgvPedidos.Item("Column2", n).Value & "La cantidad sugerida " & factorEmpaque * (n3 + 1) & Chr(13)
+                    msg = msg & fact & Me.DgvPedidos.Item("Column2", n).Value & "La cantidad sugerida " & factorEmpaque * (n3 + 1) & ControlChars.Cr
                 End If
             Else
-                msg2 = msg2 & fact & Me.DgvPedidos.Item("Column2", n).Value & Chr(13)
+                msg2 = msg2 & fact & Me.DgvPedidos.Item("Column2", n).Value & ControlChars.Cr
             End If
         Next
 
         If msg <> "" Then
-            MsgBox("Los siguientes  productos no cuadra a cajas: " & Chr(13) & msg, , "ERROR")
+            MsgBox("Los siguientes  productos no cuadra a cajas: " & ControlChars.Cr & msg, , "ERROR")
             bnd = 5
         ElseIf msg2 <> "" Then
-            MsgBox("Los siguientes producto no cuenta con factor de empaque" & Chr(13) & msg2, MsgBoxStyle.Information, "ERROR")
+            MsgBox("Los siguientes producto no cuenta con factor de empaque" & ControlChars.Cr & msg2, MsgBoxStyle.Information, "ERROR")
             bnd = 7
         ElseIf msg2 = "" Then
         End If

@@ -37,7 +37,7 @@ Partial Public Class FrmVts08
                 If Cproducto <> "NULL" Then
                     If IClsDevuelveDts.DevuelveBand("idprodu01", "Estruc_Producto", "WHERE idprodu01 =" & Cproducto & " AND N_optimo=1") = 0 Then
 
-                        Msg &= CStr(DgvPedidos(Ccodigo.Index, rowF).Value & " ") & CStr(DgvPedidos(Cnombre.Index, rowF).Value & Chr(13))
+                        Msg &= CStr(DgvPedidos(Ccodigo.Index, rowF).Value & " ") & CStr(DgvPedidos(Cnombre.Index, rowF).Value & ControlChars.Cr)
 
                     End If
                 End If
@@ -46,7 +46,7 @@ Partial Public Class FrmVts08
         Next
 
         If Msg <> "" Then
-            MsgBox("Los siguientes productos no cuentan con estructura: " & Chr(13) & Msg, MsgBoxStyle.OkOnly)
+            MsgBox("Los siguientes productos no cuentan con estructura: " & ControlChars.Cr & Msg, MsgBoxStyle.OkOnly)
             Return Msg
         Else
             Return Msg
@@ -121,7 +121,7 @@ Partial Public Class FrmVts08
                                 Existencia = iClsFuncionesTK.ExistenciasAdmin(DTSStruct.AsEnumerable()(filas).Item(0), ("cidalmacen=" & CidAlmacen))
                                 If Existencia = 0 Then
                                     Dim Calmacen1 As String = DgvPedidos.Item(Calmacen.Index, rowF).Value
-                                    Msg1 &= DTSStruct.AsEnumerable()(filas).Item(1) & " que pertenece al paquete " & DgvPedidos.Item(Cnombre.Index, rowF).Value & " en el almacén: " & Calmacen1 & Chr(13)
+                                    Msg1 &= DTSStruct.AsEnumerable()(filas).Item(1) & " que pertenece al paquete " & DgvPedidos.Item(Cnombre.Index, rowF).Value & " en el almacén: " & Calmacen1 & ControlChars.Cr
                                     band1 = 2
                                 End If
                             Next
@@ -131,11 +131,11 @@ Partial Public Class FrmVts08
                             Existencia = iClsFuncionesTK.ExistenciasAdmin(Cproducto, ("cidalmacen=" & CidAlmacen))
                             If Existencia = 0 Then
                                 Dim almacen As String = Trim(DgvPedidos.Item(Calmacen.Index, rowF).Value)
-                                Msg1 &= DgvPedidos.Item(Ccodigo.Index, rowF).Value & " en el almacén: " & almacen & Chr(13)
+                                Msg1 &= DgvPedidos.Item(Ccodigo.Index, rowF).Value & " en el almacén: " & almacen & ControlChars.Cr
                                 band1 = 3
 
                             ElseIf Existencia < DgvPedidos.Item(Cunidades.Index, rowF).Value Then
-                                Msg2 &= DgvPedidos(Ccodigo.Index, rowF).Value & Chr(13)
+                                Msg2 &= DgvPedidos(Ccodigo.Index, rowF).Value & ControlChars.Cr
                                 band2 = 1
 
                             End If
@@ -145,11 +145,11 @@ Partial Public Class FrmVts08
             Next
 
             If band1 = 2 Or band1 = 3 Then
-                MsgBox("Los siguientes productos no tienen existencias:" & Chr(13) & Msg1, MsgBoxStyle.OkOnly)
+                MsgBox("Los siguientes productos no tienen existencias:" & ControlChars.Cr & Msg1, MsgBoxStyle.OkOnly)
                 exisProd = band1
             End If
             If band2 = 1 Then
-                MsgBox("En los siguientes productos, la cantidad es mayor a las existencias:" & Chr(13) & Msg2, MsgBoxStyle.OkOnly)
+                MsgBox("En los siguientes productos, la cantidad es mayor a las existencias:" & ControlChars.Cr & Msg2, MsgBoxStyle.OkOnly)
                 exisProd = band2
             End If
 

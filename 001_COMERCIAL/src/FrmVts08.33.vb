@@ -28,7 +28,7 @@ Partial Public Class FrmVts08
                     ' missing a date.
                     If DgvPedidos(Ccodigo.Index, i).Value <> "" Then
                         If DgvPedidos(Cfechaext.Index, i).Value = "" Then
-                            String1 &= DgvPedidos.Rows(i).Cells(Ccodigop01.Index).Value & " --> " & DgvPedidos.Rows(i).Cells(Cproducto.Index).Value & Chr(13)
+                            String1 &= DgvPedidos.Rows(i).Cells(Ccodigop01.Index).Value & " --> " & DgvPedidos.Rows(i).Cells(Cproducto.Index).Value & ControlChars.Cr
                         ElseIf diasrequeridos <> "NULL" AndAlso CDbl(diasrequeridos) <> 0.0 Then
                             ' Both dates go through FormatDateTime and back to Date, which drops
                             ' the time of day so only whole calendar days are counted.
@@ -39,7 +39,7 @@ Partial Public Class FrmVts08
                             ' line is listed and 3 goes into T_faltante.
                             Dim DiferenciaDias As Integer = DateDiff(DateInterval.Day, fecha1, Fecha, FirstDayOfWeek.Sunday)
                             If DiferenciaDias < CDbl(diasrequeridos) Then
-                                String2 &= DgvPedidos.Item(Ccodigo.Index, i).Value & " --> " & DgvPedidos.Item(Cnombre.Index, i).Value & Chr(13)
+                                String2 &= DgvPedidos.Item(Ccodigo.Index, i).Value & " --> " & DgvPedidos.Item(Cnombre.Index, i).Value & ControlChars.Cr
                                 ' The "AdminPAQ" branch writes the date as a {^yyyy/MM/dd}
                                 ' literal. The other writes a 'yyyyMMdd' string, which SQL Server
                                 ' reads the same way under any language setting.
@@ -58,13 +58,13 @@ Partial Public Class FrmVts08
                     End If
                 Next
                 If String1 <> "" Then
-                    MsgBox("Las siguientes partidas no tienen fecha de cliente" & Chr(13) & String1)
+                    MsgBox("Las siguientes partidas no tienen fecha de cliente" & ControlChars.Cr & String1)
                     fechacli = 1
                 End If
                 If String2 <> "" Then
                     ' CInt rounds the configured value for display only. The comparison above used
                     ' the full CDbl value.
-                    MsgBox("Las siguientes partidas no tienen los " & CInt(diasrequeridos) & " días para la producción:" & Chr(13) & String2)
+                    MsgBox("Las siguientes partidas no tienen los " & CInt(diasrequeridos) & " días para la producción:" & ControlChars.Cr & String2)
                     fechacli = 2
                 End If
             End If
@@ -111,7 +111,7 @@ Partial Public Class FrmVts08
                         If decPrecioP <> CDbl(DgvPedidos.Rows(i).Cells(Ccosto.Index).Value) Then
 
                             bandPrecio = 2
-                            propPrecio &= DgvPedidos.Rows(i).Cells(Ccodigop01.Index).Value & " " & DgvPedidos.Rows(i).Cells(Cproducto.Index).Value & " Está diferente al precio Permitido " & " El precio para esté cliente: " & decPrecioP & Chr(13)
+                            propPrecio &= DgvPedidos.Rows(i).Cells(Ccodigop01.Index).Value & " " & DgvPedidos.Rows(i).Cells(Cproducto.Index).Value & " Está diferente al precio Permitido " & " El precio para esté cliente: " & decPrecioP & ControlChars.Cr
 
                         End If
                     End If

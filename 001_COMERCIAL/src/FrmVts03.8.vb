@@ -141,13 +141,13 @@ Partial Public Class FrmVts03
                                 CreaConnection(rutactual, sTipoSistema)
                                 bContinua = 0
                                 bContinua = IClsAutomatizacionOffice.EnvioCorreoElectronico(25, "Modificación en la Fecha de Entrega:" &
-                                                                                            Chr(13) & "Modificación del Pedido: " &
+                                                                                            ControlChars.Cr & "Modificación del Pedido: " &
                                                                                             Trim(CStr(dgvPedidos(dgvPedidos.Columns("folioP").Index, intIndexPedido).Value)) &
-                                                                                            Chr(13) & "Código:           " & Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("codigoD").Index, intIndexPartida).Value)) &
-                                                                                            Chr(13) & "Descripción:      " & Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("nombreD").Index, intIndexPartida).Value)) &
-                                                                                            Chr(13) & "Cantidad:         " & Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("unidD").Index, intIndexPartida).Value)) &
-                                                                                            Chr(13) & "Fecha anterior: " & txtDFechaEnt.Text &
-                                                                                            Chr(13) & "Fecha nueva:    " & CStr(datFechaEntregaN),
+                                                                                            ControlChars.Cr & "Código:           " & Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("codigoD").Index, intIndexPartida).Value)) &
+                                                                                            ControlChars.Cr & "Descripción:      " & Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("nombreD").Index, intIndexPartida).Value)) &
+                                                                                            ControlChars.Cr & "Cantidad:         " & Trim(CStr(dgvDetallesP(dgvDetallesP.Columns("unidD").Index, intIndexPartida).Value)) &
+                                                                                            ControlChars.Cr & "Fecha anterior: " & txtDFechaEnt.Text &
+                                                                                            ControlChars.Cr & "Fecha nueva:    " & CStr(datFechaEntregaN),
                                                                                             "[Folio: " & Trim(CStr(dgvPedidos.CurrentRow.Cells("folioP").Value)) & "]")
                                 Select Case bContinua
                                     Case 0

@@ -21,8 +21,8 @@ Partial Public Class FrmVts03
                             strMensajeEliminados = strMensajeEliminados & vbCr & "Se eliminó la Entrega Parcial: " & vbCr & _
                                 "Código:           " & Trim(dgvDetallesP.CurrentRow.Cells("codigoD").Value) & vbCr & _
                                 "Descripción:      " & Trim(dgvDetallesP.CurrentRow.Cells("nombreD").Value) & vbCr & _
-                                "Cantidad:         " & _fila.Item("CANTIDAD") & Chr(10) & _
-                                "Fecha de Entrega: " & _fila.Item("FECHANUE") & Chr(13)
+                                "Cantidad:         " & _fila.Item("CANTIDAD") & ControlChars.Lf & _
+                                "Fecha de Entrega: " & _fila.Item("FECHANUE") & ControlChars.Cr
 
                             strIdentEliminado = strIdentEliminado & _fila.Item("ident") & ","
                         End If
@@ -119,15 +119,15 @@ Partial Public Class FrmVts03
                     If _fila.RowState = DataRowState.Added Then
                         strMsj = strMsj & vbCr & "Código:           " & Trim(dgvDetallesP.CurrentRow.Cells("codigoD").Value) & vbCr & _
                             "Descripción:      " & Trim(dgvDetallesP.CurrentRow.Cells("nombreD").Value) & vbCr & _
-                            "Cantidad:         " & _fila.Item("CANTIDAD") & Chr(10) & _
-                            "Fecha de Entrega: " & _fila.Item("FECHANUE") & Chr(13)
+                            "Cantidad:         " & _fila.Item("CANTIDAD") & ControlChars.Lf & _
+                            "Fecha de Entrega: " & _fila.Item("FECHANUE") & ControlChars.Cr
                     End If
                     If _fila.RowState <> DataRowState.Deleted Then
                         If _fila.Item("embarque") = 0 Then
                             strMsj = strMsj & vbCr & "Código:           " & Trim(dgvDetallesP.CurrentRow.Cells("codigoD").Value) & vbCr & _
                                 "Descripción:      " & Trim(dgvDetallesP.CurrentRow.Cells("nombreD").Value) & vbCr & _
-                                "Cantidad:         " & _fila.Item("CANTIDAD") & Chr(10) & _
-                                "Fecha de Entrega: " & _fila.Item("FECHANUE") & Chr(13)
+                                "Cantidad:         " & _fila.Item("CANTIDAD") & ControlChars.Lf & _
+                                "Fecha de Entrega: " & _fila.Item("FECHANUE") & ControlChars.Cr
                         End If
                     End If
                 Next

@@ -9,7 +9,7 @@ Partial Public Class FrmVts01
         '''********************************************************************************************
 
         Dim folio As Long
-        finmayorinc1()
+        releeEstadoPedido()
         If estatusPedido > 45 Then
             Call IClsLlenaControl.Mensaje(LblInfo, picMensajes, "El pedido no se encuentra, en el área de responsabilidad", 5)
             LblInfo.Focus()

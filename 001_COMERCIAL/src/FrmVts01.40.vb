@@ -39,7 +39,7 @@ Partial Public Class FrmVts01
     End Property
 
     'antes de liberar, vuelve a leer el estado vigente del pedido cargado
-    Private Sub finmayorinc1()
+    Private Sub releeEstadoPedido()
         Dim folio As Long
         If Not Long.TryParse(Trim(TxtNoPedido.Text), folio) Then Exit Sub
         Dim dt As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Estado FROM seguimiento WHERE cfolio = @p0", folio)

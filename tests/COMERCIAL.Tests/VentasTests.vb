@@ -127,7 +127,7 @@ Public Class VentasTests
         frm.GetType().GetField("claveUser", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, "admin")
         CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
         Llama(frm, "tstLibera_Click", frm, EventArgs.Empty)
-        ' el estado se vuelve a leer al liberar (finmayorinc1): 50 > 45, fuera del área de ventas, y
+        ' el estado se vuelve a leer al liberar (releeEstadoPedido): 50 > 45, fuera del área de ventas, y
         ' no se libera aunque la contraseña sea correcta
         Assert.Equal(50, CInt(Campo(frm, "estatusPedido")))
         Assert.Equal("", CType(Campo(frm, "txtPwd"), TextBox).Text)

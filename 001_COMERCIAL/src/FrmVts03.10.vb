@@ -48,11 +48,11 @@ Partial Public Class FrmVts03
 
         Public Folio As String
 
-        Public Sub New(ByVal arg0 As FolioMatcher)
+        Public Sub New(ByVal origen As FolioMatcher)
 
             ' A Nothing source leaves Folio as Nothing.
-            If arg0 Is Nothing Then Return
-            Folio = arg0.Folio
+            If origen Is Nothing Then Return
+            Folio = origen.Folio
 
         End Sub
 

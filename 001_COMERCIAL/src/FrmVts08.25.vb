@@ -97,8 +97,7 @@ Partial Public Class FrmVts08
     ''' Reads the tracking state of the current folio as an order ('P').
     ''' </summary>
     Public Function verificarEstado() As Integer
-        Dim estado As Integer = IClsDevuelveDts.DevuelveValor("Estado", "seguimiento", "WHERE Cfolio=" + Str(Val(txtFolio.Text)) + " and tipodoc='P'", "S")
-        Return estado
+        Return IClsDevuelveDts.DevuelveValor("Estado", "seguimiento", "WHERE Cfolio=" + Str(Val(txtFolio.Text)) + " and tipodoc='P'", "S")
     End Function
 
     ''' <summary>

@@ -1,4 +1,4 @@
-' Pieza nueva de FrmAlm05: nombres que el código usa y ningún archivo declaraba (gaps/own.md).
+' Nombres que el código usa y ningún archivo declaraba.
 Partial Public Class FrmAlm05
     Inherits System.Windows.Forms.Form
 

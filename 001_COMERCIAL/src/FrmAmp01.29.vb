@@ -1,9 +1,9 @@
-' Pieza nueva de FrmAmp01: nombres que el código usa y ningún archivo declaraba (gaps/own.md),
-' y los eventos de dgvCapas que no tenían método (gaps/pieces.md §3).
+' Nombres que el código usa y ningún archivo declaraba,
+' y los eventos de dgvCapas que no tenían método.
 Partial Public Class FrmAmp01
     Inherits System.Windows.Forms.Form
 
-    ' Métodos de costeo que no admiten insumos (los códigos que rechaza FrmAmp01.4: 1 y 8).
+    ' Métodos de costeo que no admiten insumos (los códigos que rechaza tsbagregar_Click: 1 y 8).
     Private Enum ENUMCUS
         _peps = 1
         _ueps = 8
@@ -109,7 +109,7 @@ Partial Public Class FrmAmp01
     Private Const Gcodtipomov As Byte = cFND_grdEncima
     Private Const Gcodtipomov2 As Byte = cFND_noCargaMiDT
 
-    ' Copia de FrmAmp06.buscaTipo (gaps/own.md F: "exists identically").
+    ' Copia de FrmAmp06.buscaTipo.
     Private Sub buscaTipo()
         Try
 

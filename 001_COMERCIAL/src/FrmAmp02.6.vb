@@ -1,4 +1,4 @@
-' Pieza nueva de FrmAmp02: clases de mensaje y el bloqueo de la forma mientras carga.
+' Clases de mensaje y el bloqueo de la forma mientras carga.
 Partial Public Class FrmAmp02
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-' Pieza nueva de FrmAmp04: componentes de un producto de mezcla (con padre), llamado desde
+' Componentes de un producto de mezcla (con padre), llamado desde
 ' ObtenerComponentes.
 Partial Public Class FrmAmp04
     Inherits System.Windows.Forms.Form

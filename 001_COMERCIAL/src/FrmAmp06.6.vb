@@ -1,4 +1,4 @@
-' Pieza nueva de FrmAmp06: posición y carga de la búsqueda de tipos de movimiento (BuscaF3).
+' Posición y carga de la búsqueda de tipos de movimiento (BuscaF3).
 Partial Public Class FrmAmp06
     Inherits System.Windows.Forms.Form
 

@@ -149,7 +149,7 @@ Partial Public Class FrmAmp01
                 End If
 
                 If uexist < CDbl(DgvEntradas.Item(2, ren).Value) Then
-                    mensaje = mensaje & Trim(DgvEntradas.Item(3, ren).Value) & " " & Trim(DgvEntradas.Item(5, ren).Value) & Chr(13)
+                    mensaje = mensaje & Trim(DgvEntradas.Item(3, ren).Value) & " " & Trim(DgvEntradas.Item(5, ren).Value) & ControlChars.Cr
                 End If
 
             Next

@@ -135,7 +135,7 @@ Partial Public Class FrmAmp01
                         sSerMov = Mid(FrmGen002_Busquedas.GCodigo, FrmGen002_Busquedas.GCodigo.LastIndexOf(">") + 2)
                         llenaMp()
                     Else
-                        MsgBox("El componente seleccionado no esta programado en la orden de producción", 48)
+                        MsgBox("El componente seleccionado no esta programado en la orden de producción", MsgBoxStyle.Exclamation)
                         txtDescComp.Text = ""
                         txtCant.Text = ""
                         TxtCodigo.Text = ""

@@ -100,7 +100,7 @@ Partial Public Class FrmAmp01
         ' Keys are filtered only while the current column is 2, 6 or 28. Digits, backspace and the
         ' dot are allowed.
         If iColum = 6 Or iColum = 28 Or iColum = 2 Then
-            If Char.IsDigit(cCaracter) Or cCaracter = ChrW(8) Or cCaracter = "." Then
+            If Char.IsDigit(cCaracter) Or cCaracter = ControlChars.Back Or cCaracter = "." Then
                 e.Handled = False
             Else
                 e.Handled = True

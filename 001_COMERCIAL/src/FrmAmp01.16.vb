@@ -42,7 +42,7 @@ Partial Public Class FrmAmp01
                 ' The costing-method check runs before any field is filled, so a rejected product
                 ' leaves the previous values on screen.
                 If iCostoP = ENUMCUS._ueps Or iCostoP = ENUMCUS._peps Then
-                    MsgBox("No se pueden agregar insumos, con método de costeo no permitido", 64)
+                    MsgBox("No se pueden agregar insumos, con método de costeo no permitido", MsgBoxStyle.Information)
                     Exit Sub
                 ElseIf FrmGen002_Busquedas.GCodigo = TxtCodigo.Text Then
                     MsgBox("La materia prima que intenta agregar no es permitida, ya que es el compotente que vas a consumir", vbCritical)

@@ -49,7 +49,7 @@ Partial Public Class FrmAmp01
         ' With no rows, the panel is hidden and the detail, movement and menu controls are enabled
         ' again, so the form is not left locked.
         If iDtsSerie.Rows.Count = 0 Then
-            MsgBox("No existen series con la combinación de orden de producción, producto y almacén... Favor de checar la información que sea correcta", 0)
+            MsgBox("No existen series con la combinación de orden de producción, producto y almacén... Favor de checar la información que sea correcta", MsgBoxStyle.OkOnly)
             pnlSeries.Visible = False
             pnlSeries.Visible = False
             grbDetalle.Enabled = True
@@ -95,7 +95,7 @@ Partial Public Class FrmAmp01
 
 
         If (dgvSeries.RowCount = 0) Then
-            MsgBox("No hay elementos para agregar", 0)
+            MsgBox("No hay elementos para agregar", MsgBoxStyle.OkOnly)
         Else
             ' cIdIndice may carry a suffix after "-". Only the leading part is the
             ' planea_produccion id, e.g. "12-3" gives 12.

@@ -52,8 +52,8 @@ Partial Public Class FrmAmp01
                 totalSel()
             End If
         Else
-            ' Key code 46 is Delete; only movements other than "Salida" may remove series rows.
-            If e.KeyCode = 46 Then
+            ' Only movements other than "Salida" may remove series rows.
+            If e.KeyCode = Keys.Delete Then
                 If MsgBox("Realmente deseas eliminar el registro seleccionado", vbSystemModal + vbYesNo, Nothing) = vbYes Then
                     dgvSeries.Rows.Remove(dgvSeries.CurrentRow)
                     totalSel()
@@ -63,8 +63,7 @@ Partial Public Class FrmAmp01
     End Sub
     Private Sub dgvCapas_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvCapas.KeyUp
 
-        ' 115 is F4, 119 is F8, 40 is Down and 38 is Up.
-        If e.KeyValue = 115 Or e.KeyValue = 119 Or e.KeyValue = 40 Or e.KeyValue = 38 Then
+        If e.KeyValue = Keys.F4 Or e.KeyValue = Keys.F8 Or e.KeyValue = Keys.Down Or e.KeyValue = Keys.Up Then
             If sTipoCapa = "LOTES" Then
                 If dgvCapas.CurrentCell.ColumnIndex = 4 Or dgvCapas.CurrentCell.ColumnIndex = 5 Then
                     ponerdtpicker()
@@ -89,7 +88,7 @@ Partial Public Class FrmAmp01
 
     Private Sub dtpFechaProd_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpFechaProd.KeyUp
 
-        If e.KeyValue = 115 Or e.KeyValue = 119 Then
+        If e.KeyValue = Keys.F4 Or e.KeyValue = Keys.F8 Then
             Call ponerFecha()
         End If
     End Sub
@@ -139,7 +138,7 @@ Partial Public Class FrmAmp01
             ' Chr(0) and ends with a double Chr(0). Splitting on Chr(0) therefore leaves empty
             ' strings after the last entry, and the loop below stops at the first piece without
             ' "#". data must be set by leerArchivo, which only happens for "LORLEREL I COMERCIAL".
-            sAduanas = data.Split(Chr(0))
+            sAduanas = data.Split(ControlChars.NullChar)
             cmbAduana.Items.Clear()
 
             For i As Integer = 0 To sAduanas.Length - 1
@@ -167,7 +166,7 @@ Partial Public Class FrmAmp01
         If sTipoSistema = "LORLEREL I COMERCIAL" Then
             ' Fixed 4096-character buffer of Chr(0). A longer ADUANAS section comes back
             ' truncated, and an empty section leaves it all Chr(0), so sAduanas(0) is "".
-            sRetVal = New String(Chr(0), 4096)
+            sRetVal = New String(ControlChars.NullChar, 4096)
             directorioLorlerel = (New Librerias.RegistrySL).LeerRegistro(2, "LORLEREL I COMERCIAL")
             Dim numBytes As Integer = GetPrivateProfileSection("ADUANAS", sRetVal, Len(sRetVal), directorioLorlerel & "\Vistas.ini")
         End If
@@ -175,8 +174,7 @@ Partial Public Class FrmAmp01
     End Sub
 
     Private Sub cmbAduana_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbAduana.KeyUp
-        ' 13 is Enter, 115 is F4.
-        If e.KeyValue = 13 Or e.KeyValue = 115 Then
+        If e.KeyValue = Keys.Enter Or e.KeyValue = Keys.F4 Then
             Call ponerAduana()
         End If
     End Sub
@@ -334,7 +332,7 @@ Partial Public Class FrmAmp01
     End Sub
 
     Private Sub dtpFechaDev_KeyUp(sender As Object, e As KeyEventArgs) Handles dtpFechaDev.KeyUp
-        If e.KeyValue = 115 Or e.KeyValue = 119 Then
+        If e.KeyValue = Keys.F4 Or e.KeyValue = Keys.F8 Then
             Call ponerFecha()
         End If
     End Sub
@@ -390,7 +388,7 @@ Partial Public Class FrmAmp01
 
     Private Sub dgvDevCapas_KeyUp(sender As Object, e As KeyEventArgs) Handles dgvDevCapas.KeyUp
 
-        If e.KeyValue = 115 Or e.KeyValue = 119 Or e.KeyValue = 40 Or e.KeyValue = 38 Then
+        If e.KeyValue = Keys.F4 Or e.KeyValue = Keys.F8 Or e.KeyValue = Keys.Down Or e.KeyValue = Keys.Up Then
             If sTipoCapa = "LOTES" Then
                 If dgvDevCapas.CurrentCell.ColumnIndex = 4 Or dgvDevCapas.CurrentCell.ColumnIndex = 8 Then
                     ponerdtpicker()

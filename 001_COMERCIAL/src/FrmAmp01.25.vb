@@ -36,7 +36,7 @@ Partial Public Class FrmAmp01
 
         If bCerrar Then
             ' A result of 7 is No: the close is cancelled and the form stays open.
-            If MsgBox("Deseas salir del módulo sin guardar cambios", vbYesNo) = 7 Then
+            If MsgBox("Deseas salir del módulo sin guardar cambios", vbYesNo) = MsgBoxResult.No Then
                 e.Cancel = 1
             End If
         End If

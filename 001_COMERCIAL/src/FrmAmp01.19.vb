@@ -197,7 +197,7 @@ Partial Public Class FrmAmp01
         DgvComponente.Focus()
         ' Closing the series panel resets the current component's sCantUM to zero, shown as "0.00"
         ' with 2 decimals.
-        DgvComponente.Item(DgvComponente.Columns("sCantUM").Index, DgvComponente.CurrentRow.Index).Value = FormatNumber(CStr("0"), iDecimal)
+        DgvComponente.Item(DgvComponente.Columns("sCantUM").Index, DgvComponente.CurrentRow.Index).Value = FormatNumber("0", iDecimal)
 
 
     End Sub

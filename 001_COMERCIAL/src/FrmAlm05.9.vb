@@ -97,7 +97,7 @@ Partial Public Class FrmAlm05
                 tsbExisten.Enabled = True
                 tsbGuardar.Enabled = True
             ElseIf iFolioDocto = 6 Or iFolioDocto = 5 Then
-                If MsgBox("Deseas realizar nuevamente la operación de guardar....", 36) = 6 Then
+                If MsgBox("Deseas realizar nuevamente la operación de guardar....", 36) = MsgBoxResult.Yes Then
                     tsbGuardar.Enabled = True
                 End If
             End If
@@ -204,7 +204,7 @@ Partial Public Class FrmAlm05
             If e.ColumnIndex = 2 Then
 
                 If dgvComponente.Item(5, e.RowIndex).Value = 0 Then
-                    MsgBox("No es posible realizar movimientos en automático, el proceso cuenta con entradas o salidas parciales o totales", 48)
+                    MsgBox("No es posible realizar movimientos en automático, el proceso cuenta con entradas o salidas parciales o totales", MsgBoxStyle.Exclamation)
 
                     Exit Sub
                 End If
@@ -216,13 +216,13 @@ Partial Public Class FrmAlm05
                 End If
 
                 If dgvComponente.Item(4, e.RowIndex).Value <> dgvComponente.Item(8, e.RowIndex).Value Then
-                    MsgBox("No es posible realizar movimientos en automático, el proceso cuenta con entradas o salidas parciales o totales", 48)
+                    MsgBox("No es posible realizar movimientos en automático, el proceso cuenta con entradas o salidas parciales o totales", MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
 
 
                 If dgvComponente.Item(6, e.RowIndex).Value = 0 And bChecaExis = 1 Then
-                    MsgBox("Algun insumo del componente no tiene existencias", 48)
+                    MsgBox("Algun insumo del componente no tiene existencias", MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
 
@@ -249,7 +249,7 @@ Partial Public Class FrmAlm05
 
         If dgvComponente.CurrentCell.ColumnIndex = 4 Then
 
-            If Char.IsDigit(carater) Or carater = Chr(8) Or CStr(carater) = "." Then
+            If Char.IsDigit(carater) Or carater = ControlChars.Back Or CStr(carater) = "." Then
                 e.Handled = False
             Else
                 e.Handled = True

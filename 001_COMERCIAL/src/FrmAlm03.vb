@@ -639,14 +639,14 @@ Public Class FrmAlm03
     End Sub
     Private Sub txtOrdP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOrdP.KeyPress
         iclsLlenaControl.numeros(e, txtOrdP, 10, 46)
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             If txtOrdP.Text <> "" Then
                 System.Windows.Forms.SendKeys.Send("{TAB}")
             End If
         End If
     End Sub
     Private Sub txtOrdP_KeyUp(sender As Object, e As KeyEventArgs) Handles txtOrdP.KeyUp
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             folio()
             btnFolio.Focus()
         End If

@@ -52,7 +52,7 @@ Partial Public Class FrmAmp02
 
     Private Sub txtCProduccion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCProduccion.KeyPress
         ' Enter acts as Tab, so leaving the box triggers the lookup in LostFocus.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
         End If
     End Sub

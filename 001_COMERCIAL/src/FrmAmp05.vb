@@ -329,7 +329,7 @@ Public Class FrmAmp05
 
     Private Sub DgvPedidos_KeyUp(sender As Object, e As KeyEventArgs) Handles DgvPedidos.KeyUp
         Try
-            If e.KeyValue = 38 Or e.KeyValue = 40 Or e.KeyValue = 37 Or e.KeyValue = 39 Or e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Up Or e.KeyValue = Keys.Down Or e.KeyValue = Keys.Left Or e.KeyValue = Keys.Right Or e.KeyValue = Keys.Enter Then
                 columna = DgvPedidos.CurrentCell.ColumnIndex
                 Call ubicarCelda(DgvPedidos.CurrentCell.ColumnIndex, DgvPedidos.CurrentRow.Index)
             ElseIf e.KeyCode = Keys.F1 Then
@@ -495,7 +495,7 @@ Public Class FrmAmp05
     End Sub
 
     Private Sub txtCodigoP_KeyUp(sender As Object, e As KeyEventArgs) Handles txtCodigoP.KeyUp
-        If e.KeyCode = 13 Or (e.KeyValue < 48) = False And (e.KeyValue > 90) = False Then
+        If e.KeyCode = Keys.Enter Or (e.KeyValue < Keys.D0) = False And (e.KeyValue > Keys.Z) = False Then
             Call catProducto()
         End If
     End Sub

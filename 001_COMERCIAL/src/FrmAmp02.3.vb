@@ -38,11 +38,11 @@ Partial Public Class FrmAmp02
     Private Sub txtCProduccion_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCProduccion.KeyDown
         Dim iKeyCode As Integer = e.KeyCode
         ' F3 sets the flag so the LostFocus raised by the TAB below skips a second lookup;
-        ' ConsultaàrdenesProduccion has already loaded the order. The flag stays 1 until some
+        ' ConsultaÓrdenesProduccion has already loaded the order. The flag stays 1 until some
         ' other key is pressed.
         If iKeyCode = Keys.F3 Then
             BbanderaF3 = 1
-            ConsultaàrdenesProduccion()
+            ConsultaÓrdenesProduccion()
             SendKeys.Send("{TAB}")
             Exit Sub
         Else
@@ -78,7 +78,7 @@ Partial Public Class FrmAmp02
                         Dim aCadena02 As String = ""
                         Dim aCadena03 As String = Nothing
                         Dim aCadena04 As String = Nothing
-                        ' This parsing is repeated in ConsultaàrdenesProduccion and
+                        ' This parsing is repeated in ConsultaÓrdenesProduccion and
                         ' CargarComponentes, and all three must split the code the same way: the
                         ' order number is the code's leading digits, whatever letter the folio has.
                         aCadena02 = ClsFuncionesTK.NumeroDeOrden(txtCProduccion.Text) 'numero de orden 
@@ -129,9 +129,9 @@ Partial Public Class FrmAmp02
     End Sub
 
     Private Sub cmdF3Produccion_Click(sender As Object, e As EventArgs) Handles cmdF3Produccion.Click
-        ConsultaàrdenesProduccion()
+        ConsultaÓrdenesProduccion()
     End Sub
-    Private Sub ConsultaàrdenesProduccion()
+    Private Sub ConsultaÓrdenesProduccion()
         Try
 
             Dim iTablaOp As DataTable

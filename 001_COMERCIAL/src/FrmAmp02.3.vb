@@ -68,8 +68,8 @@ Partial Public Class FrmAmp02
                     CargarDatos()
                     Dim Foundnum() As DataRow
                     ' Quotes are doubled because Select takes a filter expression. Only codes
-                    ' already in the Codigo column of dtàrdenesProduccionB are loaded.
-                    Foundnum = dtàrdenesProduccionB.Select("Codigo = '" & Trim(txtCProduccion.Text).Replace("'", "''") & "'")
+                    ' already in the Codigo column of dtÓrdenesProduccionB are loaded.
+                    Foundnum = dtÓrdenesProduccionB.Select("Codigo = '" & Trim(txtCProduccion.Text).Replace("'", "''") & "'")
 
                     If Foundnum.Any Then
                         CargarComponentes()

@@ -29,22 +29,22 @@ Partial Public Class FrmAmp02
             End If
 
 
-            dtàrdenesProduccion = dsProductos.Tables(0)
+            dtÓrdenesProduccion = dsProductos.Tables(0)
 
             ' Clone copies only the columns, so the table starts empty and is filled with the
             ' section 1 and 2 rows below.
-            dtàrdenesProduccionB = dtàrdenesProduccion.Clone() ' creamos una copia de la estructura de la tabla anterior
-            drProductos = dtàrdenesProduccion.Select("seccion = 1 OR seccion = 2") ' seleccionamos los datos que cumplan la condición y alimentamos un DataRow
+            dtÓrdenesProduccionB = dtÓrdenesProduccion.Clone() ' creamos una copia de la estructura de la tabla anterior
+            drProductos = dtÓrdenesProduccion.Select("seccion = 1 OR seccion = 2") ' seleccionamos los datos que cumplan la condición y alimentamos un DataRow
 
             For Each fila In drProductos
-                dtàrdenesProduccionB.ImportRow(fila) ' importamos las filas de la condición a la nueva tabla
+                dtÓrdenesProduccionB.ImportRow(fila) ' importamos las filas de la condición a la nueva tabla
             Next
 
             ' These columns are dropped only after filtering, because the Select above needs
             ' seccion.
-            dtàrdenesProduccionB.Columns.Remove("orden")
-            dtàrdenesProduccionB.Columns.Remove("folio")
-            dtàrdenesProduccionB.Columns.Remove("seccion")
+            dtÓrdenesProduccionB.Columns.Remove("orden")
+            dtÓrdenesProduccionB.Columns.Remove("folio")
+            dtÓrdenesProduccionB.Columns.Remove("seccion")
 
 
 

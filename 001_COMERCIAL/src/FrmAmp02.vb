@@ -107,8 +107,8 @@ Partial Public Class FrmAmp02
     ''' These tables start as Nothing, so any read before they are assigned throws
     ''' NullReferenceException.
     ''' </summary>
-    Private dtàrdenesProduccion As DataTable
-    Private dtàrdenesProduccionB As DataTable
+    Private dtÓrdenesProduccion As DataTable
+    Private dtÓrdenesProduccionB As DataTable
 
     ''' <summary>
     ''' This table also starts as Nothing until it is assigned.

@@ -11,7 +11,7 @@ Public Class FrmAlm03
     Dim ValAnt As Double
     Dim ValNue As Double
     Dim cantidad As Double
-    Private Sub FrmApt03_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmAlm03_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
         End If
         BackgroundWorker1.Dispose()

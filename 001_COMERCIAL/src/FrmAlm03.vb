@@ -18,7 +18,7 @@ Public Class FrmAlm03
         If Not Disposing Then Me.Dispose()
         If Not Disposing Then Me.Close()
     End Sub
-    Private Sub FrmApt03_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmAlm03_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If OdbConnection.sTipoSistema = "AdminPAQ" = True Then
         End If
         iclsConfiguraControl.InicializaForm(Me, "Modificación seguimiento Producción")

@@ -55,7 +55,7 @@ Public Class FrmAlm03
             MessageBox.Show(exc.Message)
         End Try
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnTipoMov.Click
+    Private Sub btnTipoMov_Click(sender As Object, e As EventArgs) Handles btnTipoMov.Click
         buscaTipo()
         txtOrdP.Focus()
     End Sub

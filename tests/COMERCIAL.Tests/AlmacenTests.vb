@@ -474,7 +474,7 @@ Public Class AlmacenTests
                     For Each paso In {New Object() {0, 1, "4.5"}, New Object() {3, 3, "9.5"}}
                         frm.cmbTipo.SelectedIndex = CInt(paso(0))
                         Using EligeEnBusqueda(CStr(paso(1)), avisos)
-                            Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                            Llama(frm, "btnTipoMov_Click", frm, EventArgs.Empty)
                         End Using
                         Using EligeEnBusqueda(folio(CInt(paso(1))), avisos)
                             Llama(frm, "Button4_Click", frm, EventArgs.Empty)
@@ -545,7 +545,7 @@ Public Class AlmacenTests
             Application.DoEvents()
             frm.cmbTipo.SelectedIndex = tipo
             Using EligeEnBusqueda(concepto, avisos)
-                Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                Llama(frm, "btnTipoMov_Click", frm, EventArgs.Empty)
             End Using
             Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
                 Llama(frm, "Button4_Click", frm, EventArgs.Empty)
@@ -1072,7 +1072,7 @@ Public Class AlmacenTests
                     Espera(Function() Not frm.BackgroundWorker1.IsBusy)
                     Application.DoEvents()
                     Using EligeEnBusqueda("1", avisos)
-                        Llama(frm, "Button1_Click", frm, EventArgs.Empty)
+                        Llama(frm, "btnTipoMov_Click", frm, EventArgs.Empty)
                     End Using
                     Using EligeEnBusqueda("9480", avisos)
                         Llama(frm, "Button4_Click", frm, EventArgs.Empty)

@@ -212,7 +212,7 @@ Public Class FrmAlm03
         End Try
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles btnFolio.Click
+    Private Sub btnFolio_Click(sender As Object, e As EventArgs) Handles btnFolio.Click
         folio()
     End Sub
 

@@ -477,7 +477,7 @@ Public Class AlmacenTests
                             Llama(frm, "btnTipoMov_Click", frm, EventArgs.Empty)
                         End Using
                         Using EligeEnBusqueda(folio(CInt(paso(1))), avisos)
-                            Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                            Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
                         End Using
                         Assert.True(frm.DgvMovAlmacen.RowCount = 1, String.Join(" | ", avisos))
                         frm.DgvMovAlmacen.Rows(0).Cells("cant").Value = paso(2)
@@ -548,7 +548,7 @@ Public Class AlmacenTests
                 Llama(frm, "btnTipoMov_Click", frm, EventArgs.Empty)
             End Using
             Using EligeEnBusqueda(CStr(Sql("SELECT CFOLIO FROM admDocumentos WHERE CIDDOCUMENTO > @p0", ultimo)(0)(0)).Trim, avisos)
-                Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
             End Using
             luego(frm)
         End Sub)
@@ -1075,7 +1075,7 @@ Public Class AlmacenTests
                         Llama(frm, "btnTipoMov_Click", frm, EventArgs.Empty)
                     End Using
                     Using EligeEnBusqueda("9480", avisos)
-                        Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+                        Llama(frm, "btnFolio_Click", frm, EventArgs.Empty)
                     End Using
                     Assert.True(frm.DgvMovAlmacen.RowCount = 2, String.Join(" | ", avisos))
                     Dim fila = Function(lote As String) frm.DgvMovAlmacen.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("lote2").Value) = lote)

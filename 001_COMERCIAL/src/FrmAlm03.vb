@@ -536,7 +536,7 @@ Public Class FrmAlm03
         End Try
     End Sub
 
-    Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs) Handles tsbSalir.Click
+    Private Sub tsbSalir_Click(sender As Object, e As EventArgs) Handles tsbSalir.Click
         'Eliminamos nuestro recurso y objetos correspondientes...
         BackgroundWorker1.Dispose()
         Me.Close()

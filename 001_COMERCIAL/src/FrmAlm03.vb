@@ -691,7 +691,7 @@ Public Class FrmAlm03
         TxtFecha.Text = dtpModif.Value
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles tsbBorrar.Click
+    Private Sub tsbBorrar_Click(sender As Object, e As EventArgs) Handles tsbBorrar.Click
         Try
             Dim tLlaveDocto As New SDK_ADMW.tLlaveDocto
             Dim encoding As New System.Text.UTF8Encoding

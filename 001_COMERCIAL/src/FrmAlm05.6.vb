@@ -14,7 +14,7 @@ Partial Public Class FrmAlm05
     ''' dgvExistencias with each material, its substitutes and its requirement, and marks each
     ''' component as covered or not.
     ''' </summary>
-    Private Sub tsbagregar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbExisten.Click
+    Private Sub tsbExisten_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbExisten.Click
 
         Dim dtComponentesAdmin As DataTable
         Dim bExiste As Integer

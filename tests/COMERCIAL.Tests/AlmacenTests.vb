@@ -446,7 +446,7 @@ Public Class AlmacenTests
                     Assert.Equal(1, frm.dgvComponente.RowCount)
                     ' Checar Exist.: la materia prima de la orden (código y nombre) con lo requerido (10); el
                     ' componente conserva su nombre.
-                    Llama(frm, "tsbagregar_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbExisten_Click", frm, EventArgs.Empty)
                     Assert.True(frm.dgvExistencias.RowCount = 2, String.Join(" | ", avisos))
                     Assert.Equal("MP001|MATERIA PRIMA UNO|10", frm.dgvExistencias.Item(0, 1).Value & "|" & frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
                     Assert.Equal("PRODUCTO TERMINADO UNO", frm.dgvComponente.Item(0, 0).Value)

@@ -1,7 +1,7 @@
 Partial Public Class FrmAlm05
     Inherits System.Windows.Forms.Form
 
-    Private Sub tsbElimina_Click(sender As Object, e As EventArgs) Handles tsbGenera.Click
+    Private Sub tsbGenera_Click(sender As Object, e As EventArgs) Handles tsbGenera.Click
         Try
             Dim dtsPrSal As DataTable
             Dim dtSal As DataTable

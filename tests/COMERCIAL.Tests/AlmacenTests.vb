@@ -450,7 +450,7 @@ Public Class AlmacenTests
                     Assert.True(frm.dgvExistencias.RowCount = 2, String.Join(" | ", avisos))
                     Assert.Equal("MP001|MATERIA PRIMA UNO|10", frm.dgvExistencias.Item(0, 1).Value & "|" & frm.dgvExistencias.Item(1, 1).Value & "|" & CDbl(frm.dgvExistencias.Item(3, 1).Value))
                     Assert.Equal("PRODUCTO TERMINADO UNO", frm.dgvComponente.Item(0, 0).Value)
-                    Llama(frm, "tsbElimina_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbGenera_Click", frm, EventArgs.Empty)
                     espera()
                 End Using
                 Dim movs = Sql("SELECT D.CIDCONCEPTODOCUMENTO, P.CCODIGOPRODUCTO, M.CIDALMACEN, M.CUNIDADES, M.CTEXTOEXTRA1 FROM admMovimientos M INNER JOIN admDocumentos D ON M.CIDDOCUMENTO=D.CIDDOCUMENTO " &

@@ -22,7 +22,7 @@ Partial Public Class FrmAmp01
     End Sub
 #End Region
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComponente.Click
+    Private Sub btnComponente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComponente.Click
         If TxtTipo.Text <> "" Then
             If chkPlanea.Checked Then
                 If sTipoSistema = "AdminPAQ" Then

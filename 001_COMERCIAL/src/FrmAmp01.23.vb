@@ -121,7 +121,7 @@ Partial Public Class FrmAmp01
     Private Sub TxtCodigo_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCodigo.KeyDown
         ' This fires on F3 or any key value from 106 to 111.
         If e.KeyCode = Keys.F3 Or e.KeyValue < 112 = True And e.KeyValue > 105 = True Then
-            Button3_Click(sender, e)
+            btnComponente_Click(sender, e)
         End If
     End Sub
 

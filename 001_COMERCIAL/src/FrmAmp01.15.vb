@@ -26,7 +26,7 @@ Partial Public Class FrmAmp01
         Return dTotal
     End Function
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles tsbAcumulados.Click
+    Private Sub tsbAcumulados_Click(sender As Object, e As EventArgs) Handles tsbAcumulados.Click
         Try
             ' Both the list and the copy grid are emptied so that a repeated click starts a fresh
             ' tally.

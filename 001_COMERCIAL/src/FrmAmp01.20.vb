@@ -196,7 +196,7 @@ Partial Public Class FrmAmp01
     ''' the row count. For example, dNetos 5, dCantSol 3 and 10 rows select 3. Rows after N keep
     ''' their previous state.
     ''' </summary>
-    Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelecTodo.Click
+    Private Sub btnSelecTodo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelecTodo.Click
         Try
             Dim iCantidadSeleccionar As Integer = 0
             Dim iCantidad As Integer

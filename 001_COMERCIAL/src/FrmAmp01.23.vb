@@ -125,7 +125,7 @@ Partial Public Class FrmAmp01
         End If
     End Sub
 
-    Private Sub Button1_Click_3(sender As Object, e As EventArgs) Handles btnPlanea.Click
+    Private Sub btnPlanea_Click(sender As Object, e As EventArgs) Handles btnPlanea.Click
         If CmbOrdPro.Text <> "" Then
             Dim svalidachar As String
 

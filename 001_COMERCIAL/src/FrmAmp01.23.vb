@@ -268,7 +268,7 @@ Partial Public Class FrmAmp01
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles btnOrdPro.Click
+    Private Sub btnOrdPro_Click(sender As Object, e As EventArgs) Handles btnOrdPro.Click
         Try
             txtDescComp.Clear()
             txtCant.Clear()

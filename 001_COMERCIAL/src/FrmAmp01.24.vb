@@ -85,7 +85,7 @@ Partial Public Class FrmAmp01
         Next
     End Sub
 
-    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles tsbAutoriza.Click
+    Private Sub tsbAutoriza_Click(sender As System.Object, e As System.EventArgs) Handles tsbAutoriza.Click
         Dim sDescrip As String
 
         If txtOrdProd.Text = "" Then

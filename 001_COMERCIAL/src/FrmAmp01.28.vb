@@ -52,7 +52,7 @@ Partial Public Class FrmAmp01
     Private Sub DgvEntradas_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvEntradas.CellContentClick
 
     End Sub
-    Private Sub Button2_Click_2(sender As Object, e As EventArgs) Handles btnCapaMulti.Click
+    Private Sub btnCapaMulti_Click(sender As Object, e As EventArgs) Handles btnCapaMulti.Click
 
         Try
             Dim cantidadUtilizada As Integer = 0

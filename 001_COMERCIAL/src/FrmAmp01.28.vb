@@ -88,7 +88,7 @@ Partial Public Class FrmAmp01
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ToolStripButton9_Click(sender As Object, e As EventArgs) Handles tstConsolidado.Click
+    Private Sub tstConsolidado_Click(sender As Object, e As EventArgs) Handles tstConsolidado.Click
 
         ' Opens modally, so this form waits until FrmAmp06 is closed.
         FrmAmp06.ShowDialog()

@@ -14,7 +14,7 @@ Partial Public Class FrmAmp02
         If Not Disposing Then Me.Dispose()
     End Sub
 
-    Private Sub FRM_Sus_de_MP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmAmp02_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblEstado.Text = ""
         ICLSConfiguraControl.InicializaForm(Me, "Sustitución de materia prima")
         ' The wait message and the lock are applied before BackgroundWorker1 starts.

@@ -47,7 +47,7 @@ Public Class FrmRpAlm02
         End Try
     End Sub
 
-    Private Sub FrmTempo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmRpAlm02_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
 

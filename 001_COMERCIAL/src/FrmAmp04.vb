@@ -599,7 +599,7 @@ Public Class FrmAmp04
     ''' entry, so the dictionary holds only net changes. The value stored is the negation of the
     ''' cell value read at this point.
     ''' </summary>
-    Private Sub dgvAutoMP_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvAutoMP.CellContentClick
+    Private Sub dgvAutoMP_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvAutoMP.CellContentClick
         Try
             If e.RowIndex > -1 Then
                 If dgvAutoMP.Rows(e.RowIndex).Cells("bautor").Selected Then

@@ -1,4 +1,3 @@
-' Pieza nueva de FrmAlm06: la forma no tenía InitializeComponent ni Sub New (gaps/pieces.md §A3).
 ' Crea, acomoda y agrega los controles declarados en FrmAlm06.designer / .2.Designer / .3.Designer,
 ' con las columnas que el código lee de cada grid.
 Partial Public Class FrmAlm06

@@ -1,4 +1,4 @@
-' Pieza nueva de FrmAlm06: nombres que el código usa y ningún archivo declaraba (gaps/own.md E/F).
+' Nombres que el código usa y ningún otro archivo declara.
 Partial Public Class FrmAlm06
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-' Pieza nueva de FrmAlm07: nombres que el código usa y ningún archivo declaraba (gaps/own.md).
+' Nombres que el código usa y ningún otro archivo declara.
 Partial Public Class FrmAlm07
     Inherits System.Windows.Forms.Form
 

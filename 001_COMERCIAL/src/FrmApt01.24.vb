@@ -1,4 +1,4 @@
-' Pieza nueva de FrmApt01: nombres que el código usa y ningún archivo declaraba (gaps/own.md).
+' Nombres que el código usa y ningún otro archivo declara.
 Partial Public Class FrmApt01
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-' Pieza que faltaba de FrmEmb01: modos de consulta y el registro del folio de embarques.
+' Modos de consulta y el registro del folio de embarques.
 Partial Public Class FrmEmb01
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-' Pieza que faltaba de FrmEti01: arrastre de un dato de lbDatos a la etiqueta y la celda escogida.
+' Arrastre de un dato de lbDatos a la etiqueta y la celda escogida.
 Partial Public Class FrmEti01
 
     ''' <summary>Con el botón oprimido sobre lbDatos, arrastra el dato escogido (tlpEncabezado/tlpPie lo reciben).</summary>

@@ -8,7 +8,7 @@ Partial Public Class FrmAlm07
             pnlCapasMulti.Location = New Point(96, 21)
             ' The range panel stays disabled while this panel is open. The cancel handler enables
             ' it again.
-            PnlRango.Enabled = CBool(False)
+            PnlRango.Enabled = False
             pnlCapasMulti.BringToFront()
             pnlCapasMulti.Visible = True
             dgvCapaMulti.Rows.Clear()
@@ -16,9 +16,9 @@ Partial Public Class FrmAlm07
             ' row to be picked into.
             If stipo <> "25" Then   'lotes y series
                 dgvCapaMulti.Rows.Add()
-                btnMulti.Visible = CBool(0) '1 siguiente 0 ingresar
+                btnMulti.Visible = False '1 siguiente 0 ingresar
             Else
-                btnMulti.Visible = CBool(1)
+                btnMulti.Visible = True
                 Dim TDtsCapas As DataTable
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     TDtsCapas = iclsDevuelveDts.DevuelveDTS("", "", "", ConexionModo).Tables(0)
@@ -43,7 +43,7 @@ Partial Public Class FrmAlm07
         If e.ColumnIndex = 1 Then
             ponerBoton2()
         Else
-            btnMulti.Visible = CBool(0)
+            btnMulti.Visible = False
         End If
     End Sub
     Private Sub ponerBoton2()
@@ -54,9 +54,9 @@ Partial Public Class FrmAlm07
         'obtener la posicion X,Y de la celda 
         Dim rec As Rectangle = New Rectangle()
 
-        rec = dgvCapaMulti.GetCellDisplayRectangle(dgvCapaMulti.CurrentCell.ColumnIndex, dgvCapaMulti.CurrentCell.RowIndex, CBool(1))
+        rec = dgvCapaMulti.GetCellDisplayRectangle(dgvCapaMulti.CurrentCell.ColumnIndex, dgvCapaMulti.CurrentCell.RowIndex, True)
         Dim recColumn As Rectangle = New Rectangle()
-        recColumn = dgvCapaMulti.GetCellDisplayRectangle(dgvCapaMulti.CurrentCell.ColumnIndex, dgvCapaMulti.CurrentCell.RowIndex, CBool(0))
+        recColumn = dgvCapaMulti.GetCellDisplayRectangle(dgvCapaMulti.CurrentCell.ColumnIndex, dgvCapaMulti.CurrentCell.RowIndex, False)
 
         btnMulti.Size = New Point(90, 25)
         ' The button is right-aligned in the visible part of the cell. For example, a cell at
@@ -64,12 +64,12 @@ Partial Public Class FrmAlm07
         das = rec.X + rec.Width - btnMulti.Width
 
         btnMulti.Location = New Point(das, rec.Y + 1)
-        btnMulti.Visible = CBool(1)
+        btnMulti.Visible = True
     End Sub
     Private Sub tsbCancelarMult_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbCancelarMult.Click
         Cursor = Cursors.Default
-        PnlRango.Enabled = CBool(1)
-        pnlCapasMulti.Visible = CBool(0)
+        PnlRango.Enabled = True
+        pnlCapasMulti.Visible = False
     End Sub
     Private Sub btnMulti_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMulti.Click
         Application.DoEvents()
@@ -95,7 +95,7 @@ Partial Public Class FrmAlm07
                     If SCLAVEREG = dgvCapaMulti.Item(2, i).Value Then
                         MsgBox("La serie ya se ecuentra dentro de la colección", vbOKOnly + vbInformation)
                         dgvCapaMulti.Item(1, dgvCapaMulti.CurrentRow.Index).Value = ""
-                        btnMulti.Visible = CBool(0)
+                        btnMulti.Visible = False
                         Exit Sub
                     End If
                 Next
@@ -127,7 +127,7 @@ Partial Public Class FrmAlm07
                 dgvCapaMulti.Item(6, dgvCapaMulti.CurrentRow.Index).Value = TDtsCapas(0)(3)
                 dgvCapaMulti.Item(9, dgvCapaMulti.CurrentRow.Index).Value = 1
             End If
-            btnMulti.Visible = CBool(0)
+            btnMulti.Visible = False
             ' A blank row is appended so the next serial can be picked into it.
             dgvCapaMulti.Rows.Add()
         Catch ex As Exception

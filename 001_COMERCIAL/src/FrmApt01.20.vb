@@ -40,9 +40,9 @@ Partial Public Class FrmApt01
             If pnlSubProd.Visible Then
                 ' The lot panel sits to the right of the sub-product panel when that panel is
                 ' showing, otherwise at the left edge.
-                pnlMovCapas.Location = New Point(CInt(190), CInt(28))
+                pnlMovCapas.Location = New Point(190, 28)
             Else
-                pnlMovCapas.Location = New Point(CInt(11), CInt(28))
+                pnlMovCapas.Location = New Point(11, 28)
             End If
             pnlMovCapas.Visible = True
             ' Header, detail and toolbar are locked while the panel is open; the sub-product panel
@@ -134,9 +134,9 @@ Partial Public Class FrmApt01
                 ponerCapa()
             ElseIf OdbConnection.sTipo = "20" Then
                 If pnlSubProd.Visible Then
-                    pnlCapasMulti.Location = New Point(CInt(328), CInt(16))
+                    pnlCapasMulti.Location = New Point(328, 16)
                 Else
-                    pnlCapasMulti.Location = New Point(CInt(9), CInt(119))
+                    pnlCapasMulti.Location = New Point(9, 119)
                 End If
                 pnlCapasMulti.Visible = True
                 grbDetalle.Enabled = False

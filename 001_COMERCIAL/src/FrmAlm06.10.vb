@@ -186,7 +186,7 @@ Partial Public Class FrmAlm06
             dgvMateriaPrima.RefreshEdit()
         Catch ex As Exception
             ' Any failure only shows its message. Entries already added to lstCapas stay there.
-            MsgBox(ex.Message, 0)
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 

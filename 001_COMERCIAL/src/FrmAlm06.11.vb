@@ -82,7 +82,7 @@ Partial Public Class FrmAlm06
                     If dgvMateriaPrima.Item(Cantidad.Index, dgvMateriaPrima.CurrentRow.Index).Value > 0 Then
                         pnlMovCapas.Visible = True
                     Else
-                        MsgBox("No hay suficientes existencias para realizar esta operación", 0 + 16)
+                        MsgBox("No hay suficientes existencias para realizar esta operación", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
                         Exit Sub
                     End If
 
@@ -96,7 +96,7 @@ Partial Public Class FrmAlm06
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, 0 + 16)
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -175,7 +175,7 @@ Partial Public Class FrmAlm06
             Next
 
         Catch ex As Exception
-            MsgBox(ex.Message, 0)
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -227,7 +227,7 @@ Partial Public Class FrmAlm06
         ' A count of 1 means the grid holds only the empty new-entry row, so there is nothing
         ' to assign.
         If dgvCapas.RowCount = 1 Then
-            MsgBox("No hay elemento que agregar", 0)
+            MsgBox("No hay elemento que agregar", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 

@@ -157,7 +157,7 @@ Partial Public Class FrmAlm06
                             End If
                         Next
                         nuevo()
-                    ElseIf (docabono = 1 Or docabono = 8) AndAlso MsgBox("Deseas realizar nuevamente la operación de guardar....", 5) = MsgBoxResult.Retry Then
+                    ElseIf (docabono = 1 Or docabono = 8) AndAlso MsgBox("Deseas realizar nuevamente la operación de guardar....", MsgBoxStyle.RetryCancel) = MsgBoxResult.Retry Then
                         tsbGuardar.Enabled = 1
                     Else
                         nuevo()

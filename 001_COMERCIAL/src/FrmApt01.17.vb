@@ -114,7 +114,7 @@ Partial Public Class FrmApt01
             If iclsDevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ident=47 and ctipodoc=102", "S") = True Then
                 ' The Double is compared against the textbox text through VB implicit conversion.
                 If dcantidadCapa <> txtCantRes.Text Then
-                    MsgBox("No se permite capturar un valor diferente a: " & FormatNumber(txtCantRes.Text, iDecimalesUnidades, , , TriState.True), 16)
+                    MsgBox("No se permite capturar un valor diferente a: " & FormatNumber(txtCantRes.Text, iDecimalesUnidades, , , TriState.True), MsgBoxStyle.Critical)
                     Exit Sub
                 End If
             Else

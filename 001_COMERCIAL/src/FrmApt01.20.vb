@@ -216,19 +216,18 @@ Partial Public Class FrmApt01
                     If dgvCapas(1, dgvCapas.CurrentRow.Index).Value <> "" And CDbl(dgvCapas(5, dgvCapas.CurrentRow.Index).Value) > 0 Then
                         dgvCapas.Rows.Add(dgvCapas(0, dgvCapas.CurrentRow.Index).Value, "", "", dgvCapas(3, dgvCapas.CurrentRow.Index).Value, dgvCapas(4, dgvCapas.CurrentRow.Index).Value, dgvCapas(6, dgvCapas.CurrentRow.Index).Value, FormatNumber(0, OdbConnection.iDecimalesUnidades))
                     Else
-                        MsgBox("Revise los campos de Lote Productivo y/o cantidad, son necesario", 16)
+                        MsgBox("Revise los campos de Lote Productivo y/o cantidad, son necesario", MsgBoxStyle.Critical)
                     End If
                 End If
             ElseIf e.KeyCode = 46 Then
-                ' Style 36 is Yes/No with a question icon; 6 is the Yes answer, so the row is
-                ' removed only on Yes.
-                If MsgBox("Es la celda correcta que deseas eliminar", 36) = 6 Then
+                ' Style 36 is Yes/No with a question icon; the row is removed only on Yes.
+                If MsgBox("Es la celda correcta que deseas eliminar", 36) = MsgBoxResult.Yes Then
                     dgvCapas.Rows.RemoveAt(dgvCapas.CurrentRow.Index)
                 End If
             End If
         Else
             If e.KeyCode = 46 Then
-                If MsgBox("Es la celda correcta que deseas eliminar", 36) = 6 Then
+                If MsgBox("Es la celda correcta que deseas eliminar", 36) = MsgBoxResult.Yes Then
                     dgvCapas.Rows.RemoveAt(dgvCapas.CurrentRow.Index)
                 End If
             End If

@@ -33,7 +33,7 @@ Partial Public Class FrmApt01
                 End If
 
                 If TxtAlm.Text = "(Ninguno)" Then
-                    MsgBox("Debes de seleccionar un almacén existente", 0)
+                    MsgBox("Debes de seleccionar un almacén existente", MsgBoxStyle.OkOnly)
                     Return
                 End If
                 If txtCant.Text <> "" Then

@@ -147,8 +147,8 @@ Partial Public Class FrmApt01
     Private Sub tsbEliminar_Click(sender As Object, e As EventArgs) Handles tsbEliminar.Click
         Try
             Dim datos As New List(Of datosCorreo)
-            ' 36 is a Yes/No box with a question icon, and 6 is the Yes answer.
-            If MsgBox("Desea eliminar el registro seleccionado", 36, "") = 6 Then
+            ' 36 is a Yes/No box with a question icon.
+            If MsgBox("Desea eliminar el registro seleccionado", 36, "") = MsgBoxResult.Yes Then
                 Dim bEncontro As Boolean = True
                 Dim cCod As String = DgvEntradas.Item(0, DgvEntradas.CurrentCell.RowIndex).Value
                 Dim indice As Integer = -1

@@ -471,7 +471,7 @@ Partial Public Class FrmApt01
                                 If switchical = True Then
 
                                     If TxtAlm.Text = "" Or TxtAlm.Text = "(Ninguno)" Then
-                                        MsgBox("Debes de seleccionar un almacén para hacer la asignación de las series de este producto", 0)
+                                        MsgBox("Debes de seleccionar un almacén para hacer la asignación de las series de este producto", MsgBoxStyle.OkOnly)
                                         TxtProd.Text = ""
                                         txtDescrip.Text = ""
                                         TxtAlm.Focus()
@@ -636,7 +636,7 @@ Partial Public Class FrmApt01
                         If switchical = True Then
 
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                MsgBox("No es posible devolver productos configurados con lotes y series", 16, Nothing)
+                                MsgBox("No es posible devolver productos configurados con lotes y series", MsgBoxStyle.Critical, Nothing)
                                 TxtProd.Text = ""
                                 Exit Sub
                             Else
@@ -688,7 +688,7 @@ Partial Public Class FrmApt01
                             If switchical = True Then
 
                                 If TxtAlm.Text = "" Or TxtAlm.Text = "(Ninguno)" Then
-                                    MsgBox("Debes de seleccionar un almacén para hacer la asignación de las series de este producto", 0)
+                                    MsgBox("Debes de seleccionar un almacén para hacer la asignación de las series de este producto", MsgBoxStyle.OkOnly)
                                     TxtProd.Text = ""
                                     txtDescrip.Text = ""
                                     TxtAlm.Focus()
@@ -727,7 +727,7 @@ Partial Public Class FrmApt01
                                 switchical = esSerieVer = "9"
 
                                 If switchical = True Then
-                                    MsgBox("No se pueden devolver productos con pedimentos", 64, Nothing)
+                                    MsgBox("No se pueden devolver productos con pedimentos", MsgBoxStyle.Information, Nothing)
                                     sTipoCapa = ""
                                     Exit Sub
                                 End If
@@ -738,7 +738,7 @@ Partial Public Class FrmApt01
 
                                     If TxtAlm.Text = "" Then
 
-                                        MsgBox("debes de introducir el Almacén", 16, Nothing)
+                                        MsgBox("debes de introducir el Almacén", MsgBoxStyle.Critical, Nothing)
                                         TxtProd.Text = ""
                                         txtDescrip.Text = ""
                                         Exit Sub
@@ -748,7 +748,7 @@ Partial Public Class FrmApt01
 
                                     If CDbl(txtExis.Text) = 0 Then
 
-                                        MsgBox("No hay existencias de este producto con esta orden de producción para realizar devoluciones", 0, Nothing)
+                                        MsgBox("No hay existencias de este producto con esta orden de producción para realizar devoluciones", MsgBoxStyle.OkOnly, Nothing)
                                         Exit Sub
 
                                     End If
@@ -810,7 +810,7 @@ Partial Public Class FrmApt01
                                 Else
 
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                        MsgBox("No es posible devolver productos configurados con lotes y series", 64, Nothing)
+                                        MsgBox("No es posible devolver productos configurados con lotes y series", MsgBoxStyle.Information, Nothing)
                                         TxtProd.Text = ""
                                         Exit Sub
                                     End If
@@ -861,7 +861,7 @@ Partial Public Class FrmApt01
 
                             If idmovi = Nothing Then
                                 idmovi = "0"
-                                MsgBox("No se han generado entregas con esta orden de producción", 0, Nothing)
+                                MsgBox("No se han generado entregas con esta orden de producción", MsgBoxStyle.OkOnly, Nothing)
                                 Exit Sub
 
                             End If

@@ -6,7 +6,7 @@ Partial Public Class FrmApt01
         Try
             iclsLlenaControl.numeros(e, txtCant, "S", OdbConnection.iDecimalesUnidades)
 
-            If e.KeyChar = Chr(13) Then
+            If e.KeyChar = ControlChars.Cr Then
                 For i = 0 To DgvEntradas.RowCount - 1
                     If txtCant.Text = "" Then
                         Exit For

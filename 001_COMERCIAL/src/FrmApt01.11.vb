@@ -67,13 +67,13 @@ Partial Public Class FrmApt01
                 Dim producir = iclsDevuelveDts.DevuelveValor("producir", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio) + '->' + tipodoc)='" & DgvEntradas.Item(18, i).Value.ToString.Trim & "' AND idprodu01=" & DgvEntradas.Item(21, i).Value & " AND Serie=" & DgvEntradas.Item(20, i).Value, "S")
                 Dim bResultado = Val(SumaEntProd) >= Val(producir)
                 If bResultado = True Then
-                    msg = msg & "La orden de produccion: " & DgvEntradas.Item(16, i).Value & " de la Serie: " & Trim(DgvEntradas.Item(6, i).Value) & " Se ha cerrado" & Chr(13) _
-                    & "Código         : " & DgvEntradas.Item(0, i).Value & Chr(10) & "Componente     : " & DgvEntradas.Item(1, i).Value & Chr(10) _
-                    & "Planeado       : " & iclsDevuelveDts.DevuelveValor("producir", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) = '" & DgvEntradas.Item(18, i).Value & "' AND idprodu01=" & DgvEntradas.Item(5, i).Value & " AND Serie=" & DgvEntradas.Item(22, i).Value, "S") & Chr(10) _
-                    & "Total Ingresado: " & iclsDevuelveDts.DevuelveValor("ent_prod", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) = '" & DgvEntradas.Item(17, i).Value & "' AND idprodu01=" & DgvEntradas.Item(19, i).Value & " AND Serie=" & DgvEntradas.Item(26, i).Value, "S") & Chr(10) _
-                    & "Fecha de Cierre: " & FormatDateTime(Now, DateFormat.ShortDate) & Chr(10) _
-                    & "Usuario        : " & FrmPrincipal.SNomusuario & Chr(11) _
-                    & "+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++" & Chr(13)
+                    msg = msg & "La orden de produccion: " & DgvEntradas.Item(16, i).Value & " de la Serie: " & Trim(DgvEntradas.Item(6, i).Value) & " Se ha cerrado" & ControlChars.Cr _
+                    & "Código         : " & DgvEntradas.Item(0, i).Value & ControlChars.Lf & "Componente     : " & DgvEntradas.Item(1, i).Value & ControlChars.Lf _
+                    & "Planeado       : " & iclsDevuelveDts.DevuelveValor("producir", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) = '" & DgvEntradas.Item(18, i).Value & "' AND idprodu01=" & DgvEntradas.Item(5, i).Value & " AND Serie=" & DgvEntradas.Item(22, i).Value, "S") & ControlChars.Lf _
+                    & "Total Ingresado: " & iclsDevuelveDts.DevuelveValor("ent_prod", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio)) = '" & DgvEntradas.Item(17, i).Value & "' AND idprodu01=" & DgvEntradas.Item(19, i).Value & " AND Serie=" & DgvEntradas.Item(26, i).Value, "S") & ControlChars.Lf _
+                    & "Fecha de Cierre: " & FormatDateTime(Now, DateFormat.ShortDate) & ControlChars.Lf _
+                    & "Usuario        : " & FrmPrincipal.SNomusuario & ControlChars.VerticalTab _
+                    & "+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++" & ControlChars.Cr
                     Dim Fch As Date = FormatDateTime(Now, DateFormat.ShortDate)
                     Dim tbl As DataTable = iclsDevuelveDts.DevuelveDTS("ident,seccion,codigo", "planea_produccion", "WHERE RTRIM(LTRIM(STR(orden))) + RTRIM(LTRIM(folio))='" & DgvEntradas.Item(0, i).Value & "' AND idprodu01=" & DgvEntradas.Item(2, i).Value & " AND Serie=" & DgvEntradas.Item(3, i).Value, 0).Tables(0)
                     For j = 0 To tbl.Rows.Count - 1

@@ -83,7 +83,7 @@ Partial Public Class FrmApt01
                             OdbConnection.lstCapas.Add(New OdbConnection.clsCapas() With {.sPedimento = dgvSeries.Item(2, i).Value, .sCodigoP = sProd, .sCodigoA = Me.TxtAlm.Text, .sOrdProd = CmbOrdPro.Text.Trim, .dUnidades = 1})
 
                         Else
-                            cSerH = cSerH & dgvSeries.Item("serie", i).Value & Chr(13)
+                            cSerH = cSerH & dgvSeries.Item("serie", i).Value & ControlChars.Cr
 
 
                         End If
@@ -107,7 +107,7 @@ Partial Public Class FrmApt01
             ' quantity is then left unchanged.
             If cSerH <> "" Then
 
-                MsgBox("Las siguientes series ya se encuentran dadas de alta:" & Chr(13) & cSerH)
+                MsgBox("Las siguientes series ya se encuentran dadas de alta:" & ControlChars.Cr & cSerH)
             Else
                 If dgvSubProd.Visible Then
                     ' Example: 3 serials with 2 unit decimals give 3.00. Here digit grouping is

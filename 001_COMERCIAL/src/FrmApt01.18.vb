@@ -146,29 +146,29 @@ Partial Public Class FrmApt01
     End Sub
 
     Private Sub txtCodConcep_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodConcep.KeyDown
-        ' 113 is F2, and 96 to 105 are the numeric keypad digits.
-        If (e.KeyCode = 113) Or (e.KeyValue >= 96 And e.KeyValue <= 105) Then
+        ' 96 to 105 are the numeric keypad digits.
+        If (e.KeyCode = Keys.F2) Or (e.KeyValue >= 96 And e.KeyValue <= 105) Then
             buscaConcepto()
         End If
     End Sub
     Private Sub TxtTipo_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtTipo.KeyDown
-        ' 112 is F1, and 48 to 57 are the top-row digits. The current text is stored first so the
+        ' 48 to 57 are the top-row digits. The current text is stored first so the
         ' type search can use it.
-        If (e.KeyCode = 112) Or (e.KeyValue >= 48 And e.KeyValue <= 57) Then
+        If (e.KeyCode = Keys.F1) Or (e.KeyValue >= 48 And e.KeyValue <= 57) Then
             sTextoF3 = TxtTipo.Text
             buscaTipo()
         End If
     End Sub
     Private Sub TxtAlm_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtAlm.KeyDown
-        ' 114 is F3, and 65 to 90 are the letter keys.
-        If (e.KeyCode = 114) Or (e.KeyValue >= 65 And e.KeyValue <= 90) Then
+        ' 65 to 90 are the letter keys.
+        If (e.KeyCode = Keys.F3) Or (e.KeyValue >= 65 And e.KeyValue <= 90) Then
             buscaAlmacen()
         End If
     End Sub
     Private Sub TxtProd_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtProd.KeyDown
         ' In the Keys enumeration, 97 to 122 runs from NumPad1 to F11, so function keys F1 to F11
-        ' also open the product search, as F4 (115) does.
-        If (e.KeyCode = 115) Or (e.KeyValue >= 97 And e.KeyValue <= 122) Then
+        ' also open the product search, as F4 does.
+        If (e.KeyCode = Keys.F4) Or (e.KeyValue >= 97 And e.KeyValue <= 122) Then
             btnProd_Click(sender, e)
         End If
     End Sub

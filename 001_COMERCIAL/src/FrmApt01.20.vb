@@ -205,10 +205,9 @@ Partial Public Class FrmApt01
     Private Sub dgvCapas_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgvCapas.KeyPress
     End Sub
     Private Sub dgvCapas_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvCapas.KeyDown
-        ' Keys 13, 40 and 46 are Enter, Down and Delete. Delete works in any column; Enter and
-        ' Down only in column 2.
+        ' Delete works in any column; Enter and Down only in column 2.
         If dgvCapas.CurrentCell.ColumnIndex = 2 Then
-            If e.KeyCode = 13 Or e.KeyCode = 40 Then
+            If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
                 If dgvCapas.CurrentRow.Index = dgvCapas.Rows.Count - 1 Then
                     ' A row is added only from the last row, and only when column 1 has text and
                     ' column 5 is above zero. The new row keeps the current row's shared cells and
@@ -219,14 +218,14 @@ Partial Public Class FrmApt01
                         MsgBox("Revise los campos de Lote Productivo y/o cantidad, son necesario", MsgBoxStyle.Critical)
                     End If
                 End If
-            ElseIf e.KeyCode = 46 Then
+            ElseIf e.KeyCode = Keys.Delete Then
                 ' Style 36 is Yes/No with a question icon; the row is removed only on Yes.
                 If MsgBox("Es la celda correcta que deseas eliminar", 36) = MsgBoxResult.Yes Then
                     dgvCapas.Rows.RemoveAt(dgvCapas.CurrentRow.Index)
                 End If
             End If
         Else
-            If e.KeyCode = 46 Then
+            If e.KeyCode = Keys.Delete Then
                 If MsgBox("Es la celda correcta que deseas eliminar", 36) = MsgBoxResult.Yes Then
                     dgvCapas.Rows.RemoveAt(dgvCapas.CurrentRow.Index)
                 End If

@@ -119,7 +119,7 @@ Partial Public Class FrmEmb01
                                 Label23.Text = IClsDevuelveDts.DevuelveValor("E.Clave", "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado", "WHERE S.Cfolio =" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value & " AND E.ctipodoc=10", "S").Trim
                             Else
 
-                                If MsgBox("El pedido ya ha sido embarcado,Desea eliminar el (los) embraque(s)", 36) = 6 Then
+                                If MsgBox("El pedido ya ha sido embarcado,Desea eliminar el (los) embraque(s)", 36) = MsgBoxResult.Yes Then
                                     Dim resp As DataTable = IClsDevuelveDts.DevuelveDTS("Cidprodu01,cantidad,lote,Cidalmacen", "mov_embarque", "WHERE pedido=" & dgvDocumento.Item("cfolio", dgvDocumento.CurrentRow.Index).Value, 1).Tables(0)
 
                                     Dim acumLote As String
@@ -189,7 +189,7 @@ Partial Public Class FrmEmb01
         Try
             If TxtCodUni.Text <> "" Or TxtElabora.Text <> "" Or txtCantidad.Text <> "" Or DgvDetalle.Rows.Count > 0 Or dgvLote.Rows.Count > 0 Or txtCantidad2.Text <> "" Or txtCliente.Text <> "" Or txtProducto.Text <> "" Or dgvLote2.Rows.Count > 0 Then
 
-                If MsgBox("Deseas salir del módulo sin guardar cambios", 36) = 6 Then
+                If MsgBox("Deseas salir del módulo sin guardar cambios", 36) = MsgBoxResult.Yes Then
                     e.Cancel = False
                 Else
                     e.Cancel = True
@@ -208,7 +208,7 @@ Partial Public Class FrmEmb01
 
     Private Sub txtPwd_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtPwd.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
 
             If txtEstatus.Text <> "" Then
 

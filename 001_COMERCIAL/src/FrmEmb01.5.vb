@@ -138,9 +138,9 @@ Partial Public Class FrmEmb01
                         dgvEmbarques.Rows(fila).Cells("PiezasEmp").Value = Trim(txtPiezaEmp.Text)
                         dgvEmbarques.Rows(fila).Cells("ccantidad").Value = FormatNumber(cantidadTotal, iDecimal)
                         dgvEmbarques.Rows(fila).Cells("cmaquila").Value = "S/M"
-                        ' Chr(13) separates the typed observation from the delivery address in one
+                        ' ControlChars.Cr separates the typed observation from the delivery address in one
                         ' cell.
-                        dgvEmbarques.Rows(fila).Cells("cobservaciones").Value = txtObserv.Text & Chr(13) & dirEnv
+                        dgvEmbarques.Rows(fila).Cells("cobservaciones").Value = txtObserv.Text & ControlChars.Cr & dirEnv
                         dgvEmbarques.Rows(fila).Cells("pedido").Value = Trim(DgvDocumento.Item(0, DgvDocumento.CurrentRow.Index).Value)
                         dgvEmbarques.Rows(fila).Cells("Movorigen").Value = Trim(Me.DgvDetalle.Item(7, Me.DgvDetalle.CurrentRow.Index).Value)
                         dgvEmbarques.Rows(fila).Cells("Producto").Value = Trim(Me.DgvDetalle.Item(3, Me.DgvDetalle.CurrentRow.Index).Value)

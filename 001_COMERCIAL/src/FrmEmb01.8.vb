@@ -74,8 +74,7 @@ Partial Public Class FrmEmb01
     End Sub
 
     Private Sub TxtCodUni_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCodUni.KeyUp
-        ' Key code 13 is Enter.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             btnBusca.Focus()
             Call buscaUnidad()
         End If

@@ -198,7 +198,7 @@ Partial Public Class FrmEmb01
         End If
 
 
-        If MsgBox("Realmente deseas borrar el embarque seleccionado", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = 6 Then
+        If MsgBox("Realmente deseas borrar el embarque seleccionado", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
             'actualizo las tablas de acumulado por lote tomando en cuent que son muchas cantidades 
             For i As Integer = 0 To dgvEmbarques.RowCount - 1
                 Dim Querybuscade As String = IClsDevuelveDts.DevuelveValor("Cunidades", "acumuladolotestk", "WHERE Cidprodu01=" & Trim(dgvEmbarques.Rows(i).Cells("cidproducto").Value) & "AND Lote='" & Trim(dgvEmbarques.Rows(i).Cells("lote").Value) & "' AND Cidalmacen=" & Trim(dgvEmbarques.Rows(i).Cells("cidalmacen").Value), "S")

@@ -381,12 +381,12 @@ Public Class FrmEti01
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Delete (key code 46) reaches the form from any child control. MsgBox
-    ''' style 36 is Yes/No with a question icon, and 6 is Yes.
+    ''' KeyPreview is on, so Delete reaches the form from any child control. MsgBox style 36 is
+    ''' Yes/No with a question icon.
     ''' </summary>
     Private Sub FrmEti01_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = 46 And Me.lblSelect.Text <> "" Then
-            If MsgBox("¿Deseas eliminar el registro seleccionado?", 36, "") = 6 Then
+        If e.KeyCode = Keys.Delete And Me.lblSelect.Text <> "" Then
+            If MsgBox("¿Deseas eliminar el registro seleccionado?", 36, "") = MsgBoxResult.Yes Then
 
                 ' lblCoordenada is expected as "column,row". With "1,0" and tlpPie the key is
                 ' "tlpPie10", which clears lblCol8.
@@ -419,7 +419,7 @@ Public Class FrmEti01
         Try
             ' "0" is the value Load sets before any coupon type is chosen.
             If Me.lblTipo.Text <> "0" Then
-                If MsgBox("¿Deseas guardar los cambios relizados?", 36, "") = 6 Then
+                If MsgBox("¿Deseas guardar los cambios relizados?", 36, "") = MsgBoxResult.Yes Then
                     ' Single quotes are doubled so label text stays inside the SQL string
                     ' literals.
                     iClsManttoTablas.operacion("Update tblEtiqueta set Col1 = '" & Me.lblCol1.Text.Replace("'", "''") & "', " &

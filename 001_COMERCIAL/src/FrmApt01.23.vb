@@ -39,7 +39,7 @@ Partial Public Class FrmApt01
 
     End Sub
 
-    Private Function yf(movimientos As DataRow) As Boolean
+    Private Function esDeOrdenYProducto(movimientos As DataRow) As Boolean
         ' Both comparisons trim both sides and are always both evaluated.
         Return Trim(movimientos.Item("codigo")) = CmbOrdPro.Text.Trim And Trim(movimientos.Item("Ccodigop01")) = TxtProd.Text.Trim
     End Function

@@ -323,9 +323,9 @@ Partial Public Class FrmApt01
                                     Cantiord = iclsDevuelveDts.DevuelveValor("ProductID", "orgProduct", "WHERE ProductKey='" & TxtProd.Text & "'", "S")
                                 End If
 
-                                Dim Orda As String = FrmGen002_Busquedas.GDescripcion
-                                Dim Orda2 As String = Orda.Substring(Orda.IndexOf(">") + 1)
-                                Orda2 = iclsDevuelveDts.DevuelveValor("clave", "procesos", "WHERE nombre='" & Orda2 & "'", "S").Trim
+                                Dim descripcionOrden As String = FrmGen002_Busquedas.GDescripcion
+                                Dim proceso As String = descripcionOrden.Substring(descripcionOrden.IndexOf(">") + 1)
+                                proceso = iclsDevuelveDts.DevuelveValor("clave", "procesos", "WHERE nombre='" & proceso & "'", "S").Trim
                                 sCostoServ = ""
                                 sCostoMP = ""
 
@@ -346,7 +346,7 @@ Partial Public Class FrmApt01
                                     cantOrd = CDbl(iclsDevuelveDts.DevuelveValor("cantidad", "planea_produccion", "where idprodu01=" & Cantiord & "and LTRIM(RTRIM(STR(orden)))+LTRIM(RTRIM(folio))+'->'+LTRIM(RTRIM(tipodoc))" & a3 & "='" & CmbOrdPro.Text.Trim & "'", "S"))
                                 End If
 
-                                txtCosto.Text = FormatNumber(iClsFuncionesTK.dCostoEst(Cantiord, CmbOrdPro.Text.Trim, Orda2, dCostoGI, dCostoGA, sCostoMP, sCostoServ, cantOrd, 0, 0), OdbConnection.iDecimalesUnidades)
+                                txtCosto.Text = FormatNumber(iClsFuncionesTK.dCostoEst(Cantiord, CmbOrdPro.Text.Trim, proceso, dCostoGI, dCostoGA, sCostoMP, sCostoServ, cantOrd, 0, 0), OdbConnection.iDecimalesUnidades)
                                 If ActSubP = "True" Then
                                     pnlSubProd.Visible = True
                                     grbDetalle.Enabled = False

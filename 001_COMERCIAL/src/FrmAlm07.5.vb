@@ -10,7 +10,7 @@ Partial Public Class FrmAlm07
         Try
             If dgvMateriaPrima.RowCount > 0 Then
                 If totalDistribucion() > 0 Then
-                    Dim idsdvc As String = Nothing
+                    Dim idsProductos As String = Nothing
                     Dim ordenesP As String = Nothing
                     Dim dtCapa As New DataTable
                     Dim lValida As Integer = 1
@@ -27,7 +27,7 @@ Partial Public Class FrmAlm07
                             ' Each id is parsed as an integer and rewritten with the invariant
                             ' culture, so only digits and commas enter the IN list. A non-numeric
                             ' id raises FormatException, which the Catch below handles.
-                            idsdvc = idsdvc & Long.Parse(dgvMateriaPrima.Item("idMP", fila).Value.ToString.Trim, NumberStyles.Integer, CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture) & ","
+                            idsProductos = idsProductos & Long.Parse(dgvMateriaPrima.Item("idMP", fila).Value.ToString.Trim, NumberStyles.Integer, CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture) & ","
                             ' The third column of dgvTotales always starts at 0. The entered
                             ' quantity goes in the fourth column.
                             dgvTotales.Rows.Add(dgvMateriaPrima.Item("codigoMP", fila).Value.ToString.Trim,
@@ -38,9 +38,9 @@ Partial Public Class FrmAlm07
                     Next
 
                     ' This drops the trailing comma, turning "12,7," into "12,7". If no row had a
-                    ' positive quantity, idsdvc is still Nothing and this call throws, and the
+                    ' positive quantity, idsProductos is still Nothing and this call throws, and the
                     ' Catch below shows the message.
-                    idsdvc = idsdvc.Substring(0, idsdvc.Length - 1)
+                    idsProductos = idsProductos.Substring(0, idsProductos.Length - 1)
                     'Obtiene las OP con los productos que se encuentran en el Dgv
                     If OdbConnection.sTipoSistema <> "AdminPAQ" = False Then 'verificar que sea sistema AdminPAQ
 
@@ -56,7 +56,7 @@ Partial Public Class FrmAlm07
                                  "planea_produccion pp inner join mgw10005 m5 on pp.idprodu01=m5.cidprodu01",
                                  "where IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) in " & "(select IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) from planea_produccion pp where " &
                                  "pp.ident in(" & idents & ")) and " &
-                                 "pp.idprodu01 in(" & idsdvc & ") order by pp.orden", 0).Tables(0)
+                                 "pp.idprodu01 in(" & idsProductos & ") order by pp.orden", 0).Tables(0)
 
                     Else
 
@@ -68,7 +68,7 @@ Partial Public Class FrmAlm07
                                      "planea_produccion pp inner join admProductos m5 on PP.idprodu01=M5.CIDPRODUCTO",
                                      "where CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END in " & "(select CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END from planea_produccion pp where " &
                                      "pp.ident in(" & idents & ")) and " &
-                                     "pp.idprodu01 in(" & idsdvc & ") order by pp.orden", 0).Tables(0)
+                                     "pp.idprodu01 in(" & idsProductos & ") order by pp.orden", 0).Tables(0)
 
                     End If
 

@@ -102,11 +102,11 @@ Partial Public Class FrmApt01
             Dim lcodigoP As String = dtProd.Rows(f)("codigo")
             Dim bandera As String = Nothing
             Dim add As String = Nothing
-            Dim nsxcmp As String = dtProd.Rows(f)("Comp_mt").ToString.Trim
+            Dim compMt As String = dtProd.Rows(f)("Comp_mt").ToString.Trim
             Dim formatCmp As String
-            If nsxcmp.Contains("E") Then
-                Dim nuevoString As String = nsxcmp.Substring(0, nsxcmp.IndexOf("E"))
-                Dim digitos As Integer = CDbl(nsxcmp.Substring(nsxcmp.IndexOf("E") + 1))
+            If compMt.Contains("E") Then
+                Dim nuevoString As String = compMt.Substring(0, compMt.IndexOf("E"))
+                Dim digitos As Integer = CDbl(compMt.Substring(compMt.IndexOf("E") + 1))
                 If nuevoString.Contains(".") Then
                     nuevoString = nuevoString.Replace(".", "")
                 End If
@@ -115,7 +115,7 @@ Partial Public Class FrmApt01
                     cadena += "0"
                 Next
                 cadena += nuevoString
-                nsxcmp = cadena
+                compMt = cadena
             End If
             If sTipo = "General" = True Then
                 ' In "General", only rows with n_optimo 4, 2 or 1 get a node and are expanded

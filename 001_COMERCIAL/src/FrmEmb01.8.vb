@@ -111,28 +111,28 @@ Partial Public Class FrmEmb01
     End Sub
 
     Private Sub despliega()
-        Dim dtDigesto As DataTable
+        Dim dtEmbarqueDetalle As DataTable
         Try
             ' The inner join drops a folio with no mov_embarque lines, so the grid is left
             ' unchanged in that case.
-            dtDigesto = IClsDevuelveDts.DevuelveDTS("doc_embarque.*,mov_embarque.*", "doc_embarque INNER JOIN mov_embarque ON doc_embarque.folio=mov_embarque.folio", "WHERE doc_embarque.folio = " & txtFolio.Text).Tables("Tabla")
+            dtEmbarqueDetalle = IClsDevuelveDts.DevuelveDTS("doc_embarque.*,mov_embarque.*", "doc_embarque INNER JOIN mov_embarque ON doc_embarque.folio=mov_embarque.folio", "WHERE doc_embarque.folio = " & txtFolio.Text).Tables("Tabla")
 
-            If dtDigesto.Rows.Count > 0 Then
-                txtInstruccion.Text = dtDigesto(0).Item("instruccio").ToString
+            If dtEmbarqueDetalle.Rows.Count > 0 Then
+                txtInstruccion.Text = dtEmbarqueDetalle(0).Item("instruccio").ToString
                 Dim j = 0, TotalRows As Integer
                 ' Rows are added after those already in the grid: i indexes the grid and j the
                 ' query result. For example, 3 existing rows and 5 fetched give i = 3..7 and j =
                 ' 0..4. Callers that reload must clear the grid first.
-                TotalRows = dgvEmbarques.Rows.Count + dtDigesto.Rows.Count
+                TotalRows = dgvEmbarques.Rows.Count + dtEmbarqueDetalle.Rows.Count
                 For i As Integer = dgvEmbarques.Rows.Count To TotalRows - 1
                     dgvEmbarques.Rows.Add()
-                    dgvEmbarques.Rows(i).Cells("folio_nombre").Value = dtDigesto(j).Item("folio").ToString
-                    dgvEmbarques.Rows(i).Cells("pedido").Value = dtDigesto(j).Item("Pedido").ToString
-                    dgvEmbarques.Rows(i).Cells("lote").Value = dtDigesto(j).Item("lote").ToString
-                    dgvEmbarques.Rows(i).Cells("pedidoCli").Value = dtDigesto(j).Item("PedidoCli").ToString
-                    dgvEmbarques.Rows(i).Cells("Clote").Value = dtDigesto(j).Item("Crazonso01").ToString
+                    dgvEmbarques.Rows(i).Cells("folio_nombre").Value = dtEmbarqueDetalle(j).Item("folio").ToString
+                    dgvEmbarques.Rows(i).Cells("pedido").Value = dtEmbarqueDetalle(j).Item("Pedido").ToString
+                    dgvEmbarques.Rows(i).Cells("lote").Value = dtEmbarqueDetalle(j).Item("lote").ToString
+                    dgvEmbarques.Rows(i).Cells("pedidoCli").Value = dtEmbarqueDetalle(j).Item("PedidoCli").ToString
+                    dgvEmbarques.Rows(i).Cells("Clote").Value = dtEmbarqueDetalle(j).Item("Crazonso01").ToString
 
-                    Dim idProducto As String = dtDigesto(j).Item("Cidprodu01").ToString
+                    Dim idProducto As String = dtEmbarqueDetalle(j).Item("Cidprodu01").ToString
                     ' If several products share the id, the last match fills the cell. If none
                     ' matches, Cproducto stays empty.
                     Dim query = From producto In dtProducto
@@ -143,35 +143,35 @@ Partial Public Class FrmEmb01
                         dgvEmbarques.Rows(i).Cells("Cproducto").Value = p.Ccodigop01.ToString
                     Next
 
-                    dgvEmbarques.Rows(i).Cells("Producto").Value = dtDigesto(j).Item("Cnombrep01").ToString
-                    dgvEmbarques.Rows(i).Cells("Formaemp").Value = dtDigesto(j).Item("Formaemp").ToString
-                    dgvEmbarques.Rows(i).Cells("PiezasEmp").Value = dtDigesto(j).Item("PiezasEmp").ToString
-                    dgvEmbarques.Rows(i).Cells("ccantidad").Value = dtDigesto(j).Item("Cantidad").ToString
+                    dgvEmbarques.Rows(i).Cells("Producto").Value = dtEmbarqueDetalle(j).Item("Cnombrep01").ToString
+                    dgvEmbarques.Rows(i).Cells("Formaemp").Value = dtEmbarqueDetalle(j).Item("Formaemp").ToString
+                    dgvEmbarques.Rows(i).Cells("PiezasEmp").Value = dtEmbarqueDetalle(j).Item("PiezasEmp").ToString
+                    dgvEmbarques.Rows(i).Cells("ccantidad").Value = dtEmbarqueDetalle(j).Item("Cantidad").ToString
                     ' Smaquila 1 shows "C/M" and any other number shows "S/M". A non-numeric value
                     ' throws, and loading stops with the rows added so far kept.
-                    If CDbl(dtDigesto(j).Item("Smaquila").ToString) = 1 Then ''SAEDOCU.SMAQUILA
+                    If CDbl(dtEmbarqueDetalle(j).Item("Smaquila").ToString) = 1 Then ''SAEDOCU.SMAQUILA
                         dgvEmbarques.Rows(i).Cells("cmaquila").Value = "C/M"
                     Else
                         dgvEmbarques.Rows(i).Cells("cmaquila").Value = "S/M"
                     End If
-                    dgvEmbarques.Rows(i).Cells("cobservaciones").Value = dtDigesto(j).Item("Observacio").ToString
-                    dgvEmbarques.Rows(i).Cells("cliente").Value = dtDigesto(j).Item("idclien01").ToString
+                    dgvEmbarques.Rows(i).Cells("cobservaciones").Value = dtEmbarqueDetalle(j).Item("Observacio").ToString
+                    dgvEmbarques.Rows(i).Cells("cliente").Value = dtEmbarqueDetalle(j).Item("idclien01").ToString
 
-                    dgvEmbarques.Rows(i).Cells("cidproducto").Value = dtDigesto(j).Item("Cidprodu01").ToString
-                    dgvEmbarques.Rows(i).Cells("Movorigen").Value = dtDigesto(j).Item("Movorigen").ToString
-                    dgvEmbarques.Rows(i).Cells("TipoEmb").Value = dtDigesto(j).Item("TipoEmb").ToString
-                    dgvEmbarques.Rows(i).Cells("Partida").Value = dtDigesto(j).Item("Partida").ToString
+                    dgvEmbarques.Rows(i).Cells("cidproducto").Value = dtEmbarqueDetalle(j).Item("Cidprodu01").ToString
+                    dgvEmbarques.Rows(i).Cells("Movorigen").Value = dtEmbarqueDetalle(j).Item("Movorigen").ToString
+                    dgvEmbarques.Rows(i).Cells("TipoEmb").Value = dtEmbarqueDetalle(j).Item("TipoEmb").ToString
+                    dgvEmbarques.Rows(i).Cells("Partida").Value = dtEmbarqueDetalle(j).Item("Partida").ToString
 
-                    dgvEmbarques.Rows(i).Cells("maquila").Value = dtDigesto(j).Item("Smaquila").ToString
-                    dgvEmbarques.Rows(i).Cells("FechaEmb").Value = dtDigesto(j).Item("cfechae").ToString
+                    dgvEmbarques.Rows(i).Cells("maquila").Value = dtEmbarqueDetalle(j).Item("Smaquila").ToString
+                    dgvEmbarques.Rows(i).Cells("FechaEmb").Value = dtEmbarqueDetalle(j).Item("cfechae").ToString
 
                     ' Every loaded line starts marked for backorder.
                     dgvEmbarques.Rows(i).Cells("Backorder").Value = "1"
 
-                    dgvEmbarques.Rows(i).Cells("cIdMov").Value = dtDigesto(j).Item("idemb").ToString
-                    dgvEmbarques.Rows(i).Cells("cidPartida").Value = dtDigesto(j).Item("Identpar").ToString
+                    dgvEmbarques.Rows(i).Cells("cIdMov").Value = dtEmbarqueDetalle(j).Item("idemb").ToString
+                    dgvEmbarques.Rows(i).Cells("cidPartida").Value = dtEmbarqueDetalle(j).Item("Identpar").ToString
 
-                    dgvEmbarques.Rows(i).Cells("cidalmacen").Value = dtDigesto(j).Item("Cidalmacen").ToString
+                    dgvEmbarques.Rows(i).Cells("cidalmacen").Value = dtEmbarqueDetalle(j).Item("Cidalmacen").ToString
                     j += 1
                 Next
                 ' totalReg holds the grid row count after loading.

@@ -401,9 +401,9 @@ Partial Public Class FrmApt01
 
                             End If
 
-                            Dim switchical As Boolean = cControlexistencia = "17"
+                            Dim coincideControl As Boolean = cControlexistencia = "17"
 
-                            If switchical = True Then
+                            If coincideControl = True Then
 
                                 Dim dtArea As DataTable
 
@@ -466,9 +466,9 @@ Partial Public Class FrmApt01
                                 '--------------------------------------------SERIES
                             Else
 
-                                switchical = cControlexistencia = "4"
+                                coincideControl = cControlexistencia = "4"
 
-                                If switchical = True Then
+                                If coincideControl = True Then
 
                                     If TxtAlm.Text = "" Or TxtAlm.Text = "(Ninguno)" Then
                                         MsgBox("Debes de seleccionar un almacén para hacer la asignación de las series de este producto", MsgBoxStyle.OkOnly)
@@ -491,9 +491,9 @@ Partial Public Class FrmApt01
 
                                 Else
 
-                                    switchical = cControlexistencia = "20"
+                                    coincideControl = cControlexistencia = "20"
 
-                                    If switchical = True Then
+                                    If coincideControl = True Then
                                         If pnlSubProd.Visible = True Then
                                             pnlCapasMulti.Location = New Point(10, 303)
                                         Else
@@ -631,9 +631,9 @@ Partial Public Class FrmApt01
                             esSerieVer = 0
                         End If
 
-                        Dim switchical As Boolean = esSerieVer = "17"
+                        Dim coincideControl As Boolean = esSerieVer = "17"
 
-                        If switchical = True Then
+                        If coincideControl = True Then
 
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 MsgBox("No es posible devolver productos configurados con lotes y series", MsgBoxStyle.Critical, Nothing)
@@ -683,9 +683,9 @@ Partial Public Class FrmApt01
                             End If
                         Else
 
-                            switchical = esSerieVer = "4"
+                            coincideControl = esSerieVer = "4"
 
-                            If switchical = True Then
+                            If coincideControl = True Then
 
                                 If TxtAlm.Text = "" Or TxtAlm.Text = "(Ninguno)" Then
                                     MsgBox("Debes de seleccionar un almacén para hacer la asignación de las series de este producto", MsgBoxStyle.OkOnly)
@@ -724,17 +724,17 @@ Partial Public Class FrmApt01
 
                             Else
 
-                                switchical = esSerieVer = "9"
+                                coincideControl = esSerieVer = "9"
 
-                                If switchical = True Then
+                                If coincideControl = True Then
                                     MsgBox("No se pueden devolver productos con pedimentos", MsgBoxStyle.Information, Nothing)
                                     sTipoCapa = ""
                                     Exit Sub
                                 End If
 
-                                switchical = esSerieVer = "20"
+                                coincideControl = esSerieVer = "20"
 
-                                If switchical = True Then
+                                If coincideControl = True Then
 
                                     If TxtAlm.Text = "" Then
 

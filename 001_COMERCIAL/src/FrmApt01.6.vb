@@ -20,8 +20,7 @@ Partial Public Class FrmApt01
         txtOrdProd.Clear()
     End Sub
     Private Function movExtra() As String
-        Dim consulta As String = ""
-        Return consulta
+        Return ""
     End Function
     Private Sub TxtProd_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TxtProd.KeyPress
         iclsLlenaControl.Letras(e, TxtProd, 6)

@@ -10,7 +10,7 @@ Public Class FrmEmb03
         If Not Disposing Then MyBase.Dispose()
     End Sub
 
-    Private Sub FrmTransporte_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmEmb03_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ICLSLlenaControl.Mensaje(LblInfo, picMsg)
 

@@ -8,7 +8,7 @@ Partial Public Class FrmApt01
     Private Sub btnConcepto_Click(sender As Object, e As EventArgs) Handles btnConcepto.Click
         buscaTipo()
     End Sub
-    Private Sub FrmEntradaAlm_PT_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmApt01_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         Me.bgwMovimientos.Dispose()
         If OdbConnection.sTipoSistema <> "AdminPAQ" Then
         End If
@@ -18,13 +18,13 @@ Partial Public Class FrmApt01
         If Not Disposing Then Me.Dispose()
     End Sub
 
-    Private Sub FrmEntradaAlm_PT_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmApt01_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.B + Keys.Control Then
 
         End If
     End Sub
 
-    Private Sub FrmEntradaAlm_PT_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmApt01_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Dim CampoReq As New System.Data.DataColumn
             Dim CampoReq1 As New System.Data.DataColumn

@@ -240,10 +240,7 @@ Partial Public Class FrmPln02
     'CLS INSTANCAMOOS LA CLS DE FUNCIONES DONDE ESTAN LOS METODOS
 
     'SIRVE PARA LLENAR CONTROLES DE LA BD
-    ''' <summary>
-    ''' This holds a DataTable, not a String, whatever its prefix suggests.
-    ''' </summary>
-    Dim sEstadoPedido As DataTable
+    Dim dttEstadoPedido As DataTable
     Dim dttProcesos As DataTable
 
     ''' <summary>

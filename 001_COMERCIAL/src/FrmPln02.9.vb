@@ -53,11 +53,11 @@ Partial Public Class FrmPln02
             idPar = sLote.Substring(sLote.IndexOf(sFolio) + 4, 4)
 
             'Validamos el estado del pedido
-            sEstadoPedido = ICLSDevuelveDts.DevuelveDTS("Clave, Ident", "tblconceptostk TC inner join seguimiento S on TC.ident=S.estado", " where S.cFolio=" & lidOrden & " and ctipodoc=10 and tipodoc='" & SqlTexto(sOrden) & "' and partida=" & idPar & " and s.serie='" & SqlTexto(sSerie) & "'", 0).Tables(0)
+            dttEstadoPedido = ICLSDevuelveDts.DevuelveDTS("Clave, Ident", "tblconceptostk TC inner join seguimiento S on TC.ident=S.estado", " where S.cFolio=" & lidOrden & " and ctipodoc=10 and tipodoc='" & SqlTexto(sOrden) & "' and partida=" & idPar & " and s.serie='" & SqlTexto(sSerie) & "'", 0).Tables(0)
             ' With no status row iEstado stays 0, so no branch below runs and nothing is reported.
-            If sEstadoPedido.Rows.Count > 0 Then
-                lblEstadoM.Text = Trim(sEstadoPedido.Rows(0).Item("Clave"))
-                iEstado = sEstadoPedido.Rows(0).Item("Ident")
+            If dttEstadoPedido.Rows.Count > 0 Then
+                lblEstadoM.Text = Trim(dttEstadoPedido.Rows(0).Item("Clave"))
+                iEstado = dttEstadoPedido.Rows(0).Item("Ident")
             End If
 
             sClave = cboOrdenP.Text.Trim
@@ -96,7 +96,7 @@ Partial Public Class FrmPln02
                                 Call IClsManttoTablas.operacion("update seguimiento set explo=0 where cfolio=" & lidOrden & " and tipodoc='" & SqlTexto(sOrden) & "' and SERIE='" & SqlTexto(sSerie) & "' and tipodoc='" & SqlTexto(sOrden) & "'")
 
                                 'Movemos su existencia actual a ORDEN SUSPENDIDA
-                                sEstadoPedido = ICLSDevuelveDts.DevuelveDTS("Clave, Ident", "tblconceptostk TC inner join seguimiento S on TC.ident=S.estado", " where S.cFolio=" & lidOrden & " and ctipodoc=10 and S.tipodoc='" & SqlTexto(sOrden) & "' and serie='" & SqlTexto(sSerie) & "' and partida=" & idPar, 0).Tables(0)
+                                dttEstadoPedido = ICLSDevuelveDts.DevuelveDTS("Clave, Ident", "tblconceptostk TC inner join seguimiento S on TC.ident=S.estado", " where S.cFolio=" & lidOrden & " and ctipodoc=10 and S.tipodoc='" & SqlTexto(sOrden) & "' and serie='" & SqlTexto(sSerie) & "' and partida=" & idPar, 0).Tables(0)
 
                                 'Reversamos la Salida del inventario
                                 If sOrden = "P" Then
@@ -116,9 +116,9 @@ Partial Public Class FrmPln02
                                     Call IClsManttoTablas.operacion("update transacciomovi set costo=0 where idmovi=" & ICLSDevuelveDts.DevuelveValor("idmovi", "transacciodocto M08 inner join transacciomovi M10 on M08.iddocto=m10.iddocto", "where M08.concep='OP' and folio=" & lidOrden & " and serie='" & SqlTexto(sSerie) & "' and consec=" & idPar * 1000, "I"))
                                 End If
 
-                                If sEstadoPedido.Rows.Count > 0 Then
-                                    lblEstadoM.Text = Trim(sEstadoPedido.Rows(0).Item("Clave"))
-                                    iEstado = sEstadoPedido.Rows(0).Item("Ident")
+                                If dttEstadoPedido.Rows.Count > 0 Then
+                                    lblEstadoM.Text = Trim(dttEstadoPedido.Rows(0).Item("Clave"))
+                                    iEstado = dttEstadoPedido.Rows(0).Item("Ident")
                                 End If
                             End If
                         Else

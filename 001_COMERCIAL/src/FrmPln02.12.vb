@@ -147,7 +147,7 @@ Partial Public Class FrmPln02
     ''' </summary>
     Private Sub imprimeEtiquetas(ByRef Reporte As String)
         Dim CpConta As String
-        Dim FrmPln_rptEti As String
+        Dim sDatosEtiqueta As String
         Dim cFolio As Integer
         Dim RazonSocial As String
         Dim Direccion As String
@@ -226,13 +226,13 @@ Partial Public Class FrmPln02
 
             ' Nine "|"-separated fields in fixed positions. The same string feeds both label
             ' layouts.
-            FrmPln_rptEti = RazonSocial & "|" & Trim(grdPartidas.CurrentRow.Cells("CNOMBREP01").Value) & "|" & grdPartidas.CurrentRow.Cells("CIMPORTE01").Value & "|" & Lote & "|" & Direccion & "|" & Trim(grdPartidas.CurrentRow.Cells("CCODIGOP01").Value) & "|" & nUnidad & "|" & Almacen & "|" & producto
+            sDatosEtiqueta = RazonSocial & "|" & Trim(grdPartidas.CurrentRow.Cells("CNOMBREP01").Value) & "|" & grdPartidas.CurrentRow.Cells("CIMPORTE01").Value & "|" & Lote & "|" & Direccion & "|" & Trim(grdPartidas.CurrentRow.Cells("CCODIGOP01").Value) & "|" & nUnidad & "|" & Almacen & "|" & producto
 
 
             If Reporte = "rpt Eti 03.rdlc" Then
-                Call rptEtiqueta3(FrmPln_rptEti)
+                Call rptEtiqueta3(sDatosEtiqueta)
             Else
-                Call rptEtiqueta4(FrmPln_rptEti)
+                Call rptEtiqueta4(sDatosEtiqueta)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -177,7 +177,7 @@ Partial Public Class FrmPln02
                         tstSerie.Text = "Parc. Plan."
                         grdPartidas.Enabled = False
                         SeleccionaReg()
-                        If grdPartidas.CurrentRow.Cells("CANCEL_VIR").Value = CBool(1) Then
+                        If grdPartidas.CurrentRow.Cells("CANCEL_VIR").Value = True Then
                             pnlSerie.Enabled = False
                             pnlRecursos.Enabled = False
                             pnlSemana.Enabled = False

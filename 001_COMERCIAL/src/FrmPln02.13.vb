@@ -160,7 +160,7 @@ Partial Public Class FrmPln02
                 iDSemana = iDSemana + 1
             End If
             sError = IClsFuncionesTK.Verifica_Tiempos(dtFechaIni, iTurnos_Req, iDSemana, iSTurnos, iTurnoE, iHorasNT, lBandFinMes, iidgturno, sClaveMaq, dTTotal)
-            Dim infoTiempos As String() = sError.Split(Chr(13))
+            Dim infoTiempos As String() = sError.Split(ControlChars.Cr)
             If iTurnos_Max <> 1 Then
                 dtpFechaF.Value = CDate(infoTiempos(3))
             End If

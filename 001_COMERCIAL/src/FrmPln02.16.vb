@@ -160,7 +160,7 @@ Partial Public Class FrmPln02
                                 ' processing stops. Components already rescheduled in earlier
                                 ' passes keep their new values.
                                 If iIdent <> "NULL" Then
-                                    MsgBox("Existe una orden programada en en esta fecha y en esté ciclo. Programe de forma manual", 16)
+                                    MsgBox("Existe una orden programada en en esta fecha y en esté ciclo. Programe de forma manual", MsgBoxStyle.Critical)
                                     Exit Sub
                                 End If
 

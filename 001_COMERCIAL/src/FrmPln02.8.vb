@@ -32,7 +32,7 @@ Partial Public Class FrmPln02
                             BandProd = ICLSDevuelveDts.DevuelveBand("ident", "Planea_Produccion", " Where Rtrim(LTRIM(str(Orden))) + folio='" & Orden & "' and IdProdu01=" & IdProdu01 & " and FInicial<'" & FInicial.ToString("yyyyMMdd HH:mm:ss") & "' and MpReserva<>1 and CANCEL_VIR =0 and Serie= " & Serie & "")
                         End If
                         If BandProd = 1 Then
-                            MessageBox.Show("La planeación del componente no se puede eliminar, se encuentra en producción" & Chr(13) & "Para poder eliminar el movimiento debe de planear la Orden con una fecha mayor a la Actual", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            MessageBox.Show("La planeación del componente no se puede eliminar, se encuentra en producción" & ControlChars.Cr & "Para poder eliminar el movimiento debe de planear la Orden con una fecha mayor a la Actual", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
                         End If
                         If BandMrp = 1 Then
@@ -99,7 +99,7 @@ Partial Public Class FrmPln02
                                 BandProd = ICLSDevuelveDts.DevuelveBand("ident", "Planea_Produccion", " Where ident=" & Ident & " and Ffinal>'" & FInicial.ToString("yyyyMMdd HH:mm:ss") & "' and MpReserva<>1 and CANCEL_VIR = 0")
                         End If
                         If BandProd = 1 Then
-                            MessageBox.Show("La planeación del componente no se puede dar de baja virtual, se encuentra en producción" & Chr(13) & Chr(13) & "Para poder dar de baja el movimiento debe de ajustar su planeación con una fecha de terminación menor a la Actual", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            MessageBox.Show("La planeación del componente no se puede dar de baja virtual, se encuentra en producción" & ControlChars.Cr & ControlChars.Cr & "Para poder dar de baja el movimiento debe de ajustar su planeación con una fecha de terminación menor a la Actual", "Atención", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
                         End If
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then

@@ -2,7 +2,7 @@ Partial Public Class FrmPln03
     Inherits System.Windows.Forms.Form
 
     Private Sub TstEmbarque_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TstEmbarque.Click
-        subZ_INI_LimpiaDgv()
+        LimpiaSeleccion()
         ' A process and a shift must both be chosen before anything runs. incidencia is set by the
         ' folio pickers when the end folio comes before the start.
         If cmbProceso.Text = "" Or CmbTurno.Text = "" Then
@@ -17,7 +17,7 @@ Partial Public Class FrmPln03
         End If
     End Sub
     Private Sub iniciaProceso()
-        subZ_INI_LimpiaDgv()
+        LimpiaSeleccion()
         largo = 291
         iniA = 0
         bandera = 2
@@ -83,7 +83,7 @@ Partial Public Class FrmPln03
     End Sub
 
     Private Sub HScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
-        subZ_INI_LimpiaDgv()
+        LimpiaSeleccion()
         Try
             ' This uses the same mapping as the arrow buttons, taken from the bar's new value. An
             ' out-of-range index is dropped by the empty Catch, leaving both grids where they
@@ -95,7 +95,7 @@ Partial Public Class FrmPln03
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        subZ_INI_LimpiaDgv()
+        LimpiaSeleccion()
         Timer1.Enabled = True
         iniciaProceso()
         ' Switching the timer off after iniciaProceso returns makes each start of the timer give a
@@ -277,7 +277,7 @@ Partial Public Class FrmPln03
     End Sub
 
     Private Sub DgvMapa_MouseDown(sender As Object, e As MouseEventArgs) Handles DgvMapa.MouseDown
-        subZ_INI_LimpiaDgv()
+        LimpiaSeleccion()
         Try
             If rdbDetalle.Checked Then
                 If e.Button = MouseButtons.Right Then

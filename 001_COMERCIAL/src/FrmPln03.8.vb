@@ -5,7 +5,7 @@ Partial Public Class FrmPln03
     Friend WithEvents bdh As System.Windows.Forms.Label
 
     'limpia la seleccion del pizarron y de las fechas antes de redibujar o mover el mapa
-    Private Sub subZ_INI_LimpiaDgv()
+    Private Sub LimpiaSeleccion()
         If DgvMapa IsNot Nothing Then DgvMapa.ClearSelection()
         If dgvFechas IsNot Nothing Then dgvFechas.ClearSelection()
     End Sub

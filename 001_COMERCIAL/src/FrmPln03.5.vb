@@ -65,9 +65,9 @@ Partial Public Class FrmPln03
                                 ' is shown. An empty result throws here, and the handler's message
                                 ' box reports it.
                                 titulo = "Detalle: " & infDia.Rows(0)(4).ToString.Trim
-                                sText = "Clave Máquina: " & infDia.Rows(0)(1) & Chr(13) &
-                              "Nombre: " & infDia.Rows(0)(2) & Chr(13) &
-                              "Fecha: " & infDia.Rows(0)(0) & Chr(13) &
+                                sText = "Clave Máquina: " & infDia.Rows(0)(1) & ControlChars.Cr &
+                              "Nombre: " & infDia.Rows(0)(2) & ControlChars.Cr &
+                              "Fecha: " & infDia.Rows(0)(0) & ControlChars.Cr &
                               "Turno: " & infoMantto(x).turno
 
                                 msgInstantaneo(titulo, sText)
@@ -202,7 +202,7 @@ Partial Public Class FrmPln03
                 DgvMapa.Rows(e.RowIndex).Cells(e.ColumnIndex).ToolTipText = "Dar click para ver su detalle"
 
             ElseIf DgvMapa.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = Panel5.BackColor Then
-                DgvMapa.Rows(e.RowIndex).Cells(e.ColumnIndex).ToolTipText = "Dar click para ver su detalle" & Chr(13) & "de mantenimiento"
+                DgvMapa.Rows(e.RowIndex).Cells(e.ColumnIndex).ToolTipText = "Dar click para ver su detalle" & ControlChars.Cr & "de mantenimiento"
             End If
         End If
     End Sub

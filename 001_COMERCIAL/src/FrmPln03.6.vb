@@ -257,7 +257,7 @@ Partial Public Class FrmPln03
             horas = horas - 24 / Val(turno)
         End If
         Dim infoTiempos As String() = IClsFuncionesTK.Verifica_Tiempos(CDate(dtCost(0)("finicial")), CInt(dtCost(0)("tinicial")), diasSemana, Val(turno), turnosAdicionales,
-                                                                       Val(dtCost(0)("pxhora").ToString), False, CInt(ciclo(0)("idturno")), dtCost(0)("maquina").ToString.Trim, horas).Split(Chr(13))
+                                                                       Val(dtCost(0)("pxhora").ToString), False, CInt(ciclo(0)("idturno")), dtCost(0)("maquina").ToString.Trim, horas).Split(ControlChars.Cr)
         ClsFuncionesTK.ConsultaParametros("UPDATE planea_produccion SET ffinal=@p0, tfinal=@p1, durhoras=@p2 WHERE ident=@p3", infoTiempos(3), CInt(infoTiempos(4)), horas, CInt(Ident))
         ' The tables are reloaded and the map redrawn only while the folio range is valid.
         If incidencia = 0 Then

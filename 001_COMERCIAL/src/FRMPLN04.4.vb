@@ -30,16 +30,16 @@ Partial Public Class FRMPLN04
     End Sub
 
     Private Function EliminaAgrupacion(ByVal Folio As String, ByVal idDocumento As String) As Boolean
-        Dim sdks = False
+        Dim eliminada = False
         If iCLSDocumento.isRemovable = True Then
             ICLSManttoTablas.operacion("DELETE FROM TBL00005tk WHERE dciddocum=" + idDocumento)
             ICLSManttoTablas.operacion("Delete FROM SEGUIMIENTO WHERE ESTADO=20 AND cfolio=" + Folio)
             iCLSDocumento.Delete()
-            sdks = 1
+            eliminada = 1
         Else
             ExError = iCLSDocumento.getMessage()
         End If
-        Return sdks
+        Return eliminada
     End Function
 
     Private Sub agruparEnGridPrueba()

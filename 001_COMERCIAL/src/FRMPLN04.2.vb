@@ -228,7 +228,7 @@ Partial Public Class FRMPLN04
         If isNewPedido = False Then
             ' 6 is the Yes result; the second button (No) is the default, so pressing Enter does
             ' not delete.
-            If MsgBox("¿Borrar el pedido " & Me.iCLSDocumento.lFolio & "?", CInt(vbYesNo + vbDefaultButton2)) = 6 Then
+            If MsgBox("¿Borrar el pedido " & Me.iCLSDocumento.lFolio & "?", vbYesNo + vbDefaultButton2) = 6 Then
                 Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", CLSLlenaControl.msgIcono.INFORMACION)
                 Me.ICLSLlenaControl.BloqueaControl(Me, True)
                 Operacion = e_Del

@@ -226,9 +226,8 @@ Partial Public Class FRMPLN04
 
     Private Sub tsbCancelar_Click(sender As Object, e As EventArgs) Handles tsbCancelar.Click
         If isNewPedido = False Then
-            ' 6 is the Yes result; the second button (No) is the default, so pressing Enter does
-            ' not delete.
-            If MsgBox("¿Borrar el pedido " & Me.iCLSDocumento.lFolio & "?", vbYesNo + vbDefaultButton2) = 6 Then
+            ' The second button (No) is the default, so pressing Enter does not delete.
+            If MsgBox("¿Borrar el pedido " & Me.iCLSDocumento.lFolio & "?", vbYesNo + vbDefaultButton2) = MsgBoxResult.Yes Then
                 Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Espere un momento... Proceso activo", CLSLlenaControl.msgIcono.INFORMACION)
                 Me.ICLSLlenaControl.BloqueaControl(Me, True)
                 Operacion = e_Del

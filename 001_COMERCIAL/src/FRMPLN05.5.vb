@@ -179,7 +179,7 @@ Partial Public Class FRMPLN05
             Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Debe de abrir una agrupación", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
             Exit Sub
         End If
-        If MsgBox("¿Eliminar la agrupación " & folioPedido & "?", vbYesNo + vbDefaultButton2) = 6 Then
+        If MsgBox("¿Eliminar la agrupación " & folioPedido & "?", vbYesNo + vbDefaultButton2) = MsgBoxResult.Yes Then
             Me.ICLSLlenaControl.BloqueaControl(Me, True)
             Operacion = e_Elimina
             ExError = ""

@@ -111,14 +111,14 @@ Partial Public Class FrmPln06
             ElseIf e.KeyCode = Keys.F8 Then
                 ' Val gives 0 for a non-numeric folio.
                 Dim estado As String = iClsDevuelveDts.DevuelveValor("estado", "seguimiento", "WHERE tipodoc='OP' and cfolio=" & Val(txtFolio.Text) & "and serie='" & Txtserie.Text.Replace("'", "''") & "'", "S").Trim
-                If MsgBox("¿Deseas eliminar el registro seleccionado?", 36, Nothing) = 6 Then
+                If MsgBox("¿Deseas eliminar el registro seleccionado?", 36, Nothing) = MsgBoxResult.Yes Then
                     ' Deleting is refused unless more than three rows exist.
                     If DgvPedidos.RowCount > 3 Then
                         If estado <> "NULL" Then
                             ' Stored movements may be removed only while the order's tracking
                             ' state is 4.
                             If CInt(estado) <> 4 Then
-                                MsgBox("El pedido no se encuentra en el área de responsabilidad", 64)
+                                MsgBox("El pedido no se encuentra en el área de responsabilidad", MsgBoxStyle.Information)
                                 Exit Sub
                             End If
                             If DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value <> "" Then
@@ -138,7 +138,7 @@ Partial Public Class FrmPln06
                         btnGrid.Visible = False
                         If DgvPedidos.RowCount = 2 Then
                             If DgvPedidos.Rows.Count = 99 Then
-                                MsgBox("No se pueden generar más de 99 partidas", 48)
+                                MsgBox("No se pueden generar más de 99 partidas", MsgBoxStyle.Exclamation)
                                 Exit Sub
                             End If
                             ' With only two rows left, a blank line is added and the cursor is
@@ -169,7 +169,7 @@ Partial Public Class FrmPln06
         End If
         ' Orders are limited to 99 lines.
         If DgvPedidos.Rows.Count = 99 Then
-            MsgBox("No se pueden generar más de 99 partidas", 16)
+            MsgBox("No se pueden generar más de 99 partidas", MsgBoxStyle.Critical)
         Else
             DgvPedidos.Rows.Add()
             ' The new line starts at the warehouse column of the next row.

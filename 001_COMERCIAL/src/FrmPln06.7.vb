@@ -120,7 +120,7 @@ Partial Public Class FrmPln06
             If tienePlaneacion = True And comboTurnos.Visible Then
                 ' This only warns; the save still goes on.
                 If comboTurnos.Items.Count = 0 Then
-                    MsgBox("Debe crear jornadas productivas para poder calcular la fecha de producción", 48, Nothing)
+                    MsgBox("Debe crear jornadas productivas para poder calcular la fecha de producción", MsgBoxStyle.Exclamation, Nothing)
                 End If
             End If
 
@@ -145,7 +145,7 @@ Partial Public Class FrmPln06
                     End If
                 Next
                 guardar()
-                MsgBox("Transacción realizada con éxito", 64, Nothing)
+                MsgBox("Transacción realizada con éxito", MsgBoxStyle.Information, Nothing)
                 ' Reloads the order from its folio so the screen shows what was stored.
                 despliegaOrden(CInt(txtFolio.Text))
 

@@ -67,10 +67,10 @@ Partial Public Class FrmTes01
                     Else
 
                         Dim cResp As Byte = 2
-                        Dim fcAsunto As String = "El pedido: " & Me.TxtNoPedido.Text & " Se envió al área de explosión de materiales" & Chr(13)
-                        fcAsunto = fcAsunto & "Código" & Space(19) & "Descripción" & Space(16) & "Cantidad" & Chr(13)
+                        Dim fcAsunto As String = "El pedido: " & Me.TxtNoPedido.Text & " Se envió al área de explosión de materiales" & ControlChars.Cr
+                        fcAsunto = fcAsunto & "Código" & Space(19) & "Descripción" & Space(16) & "Cantidad" & ControlChars.Cr
                         For i As Integer = 0 To Me.DgvPedidos.RowCount - 1
-                            If DgvPedidos(0, i).Value <> "" Then fcAsunto = fcAsunto & Mid(Trim(DgvPedidos(0, i).Value) & Space(25), 1, 25) & Mid(Trim(DgvPedidos(2, i).Value) & Space(35), 1, 35) & Space(5) & DgvPedidos(3, i).Value & Chr(13)
+                            If DgvPedidos(0, i).Value <> "" Then fcAsunto = fcAsunto & Mid(Trim(DgvPedidos(0, i).Value) & Space(25), 1, 25) & Mid(Trim(DgvPedidos(2, i).Value) & Space(35), 1, 35) & Space(5) & DgvPedidos(3, i).Value & ControlChars.Cr
                         Next i
 
                         cResp = IClsAutomatizacionOffice.EnvioCorreoElectronico("compras@empresa.example", fcAsunto, TxtNoPedido.Text)

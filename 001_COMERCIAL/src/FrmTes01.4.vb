@@ -117,7 +117,7 @@ Partial Public Class FrmTes01
             For i As Integer = 0 To DgvPedidos.RowCount - 2
                 If DgvPedidos.Item("cproducto", i).Value <> "" Then
                     If DgvPedidos.Item("Fecha_llegada", i).Value = "" Then
-                        Plg1 = Plg1 & DgvPedidos.Rows(i).Cells(1).Value & " --> " & DgvPedidos.Rows(i).Cells(2).Value & Chr(13)
+                        Plg1 = Plg1 & DgvPedidos.Rows(i).Cells(1).Value & " --> " & DgvPedidos.Rows(i).Cells(2).Value & ControlChars.Cr
                     Else
 
                         If vl = 0 Or vl = "NULL" Or vl <= 0 Then
@@ -129,7 +129,7 @@ Partial Public Class FrmTes01
                             ' resta las fechas
 
                             If difd < vl Then
-                                Plg2 = Plg2 & DgvPedidos.Item("ID_Pedido", i).Value & " --> " & DgvPedidos.Item("Articulo", i).Value & Chr(13)
+                                Plg2 = Plg2 & DgvPedidos.Item("ID_Pedido", i).Value & " --> " & DgvPedidos.Item("Articulo", i).Value & ControlChars.Cr
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                     IClsManttoTablas.operacion("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (" & Me.TxtNoPedido.Text & ",'Ventas'," & difd & ",{^" & Format(IClsLlenaControl.FechaServer(), "yyyy/MM/dd") & "})")
                                 Else
@@ -144,11 +144,11 @@ Partial Public Class FrmTes01
 
             Next
             If Plg1 <> "" Then
-                MsgBox("Las siguientes partidas no tienen fecha de cliente" & Chr(13) & Plg1, 0 + 0, Nothing)
+                MsgBox("Las siguientes partidas no tienen fecha de cliente" & ControlChars.Cr & Plg1, 0 + 0, Nothing)
                 fechacli = 30
             End If
             If Plg2 <> "" Then
-                MsgBox("Las siguientes partidas no tienen los " & Int(vl) & " días para la producción:" & Chr(13) & Plg2, 0 + 16, Nothing)
+                MsgBox("Las siguientes partidas no tienen los " & Int(vl) & " días para la producción:" & ControlChars.Cr & Plg2, 0 + 16, Nothing)
                 fechacli = 50
             End If
 

@@ -1,5 +1,5 @@
-' Diseño de FrmTes01 (Tesorería): ninguna pieza guardó su InitializeComponent; éste crea y acomoda
-' los controles que declara FrmTes01.designer.vb, en el orden de la forma hermana FrmVts01.
+' Diseño de FrmTes01 (Tesorería): InitializeComponent crea y acomoda los controles que declara
+' FrmTes01.designer.vb, en el orden de la forma hermana FrmVts01.
 Partial Public Class FrmTes01
     Inherits System.Windows.Forms.Form
 

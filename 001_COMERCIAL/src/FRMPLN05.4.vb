@@ -23,7 +23,7 @@ Public Class componenteAgrupado
     Public codigoPadre As String
     Public codigoEstructura As String
     Public Mfolios As String
-    Public Màrdenes As String
+    Public Mordenes As String
     Public Msufijo As String
     Public Mpadres As String
     Public Mcodigop As String

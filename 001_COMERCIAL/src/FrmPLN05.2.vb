@@ -29,7 +29,7 @@ Partial Public Class FRMPLN05
                                         .documentos = grupo.Select(Function(xr) xr.Field(Of Decimal)("MOVIMIENTO")).ToArray,
                                         .unidades = grupo.Sum(Function(r) r.Field(Of Double)("unidades")),
                                         .cliente = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of String)("cliente").Trim).ToArray),
-                                        .Màrdenes = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of Double)("folio").ToString).ToArray)
+                                        .Mordenes = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of Double)("folio").ToString).ToArray)
                                         }
 
             ' This builds an OR filter over every selected movement; for documents 101 and 102 it
@@ -37,7 +37,7 @@ Partial Public Class FRMPLN05
             ' loaded and productosAgrupados and listaPadres keep their earlier contents.
             documentosQuery = ""
             For Each pedido In pedidosAgrupados
-                dgvAgrupado.Rows.Add(pedido.Màrdenes.Trim, pedido.codigo.Trim, pedido.Nombre.Trim, pedido.unidades, pedido.cliente.Trim)
+                dgvAgrupado.Rows.Add(pedido.Mordenes.Trim, pedido.codigo.Trim, pedido.Nombre.Trim, pedido.unidades, pedido.cliente.Trim)
                 For Each documento In pedido.documentos
                     If documentosQuery = "" Then
                         documentosQuery = documentosQuery & " cidmovim01=" & documento
@@ -102,7 +102,7 @@ Partial Public Class FRMPLN05
                                            .codigoPadre = "",
                                            .codigoEstructura = "",
                                            .Mfolios = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of String)("folio").ToString).ToArray),
-                                           .Màrdenes = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of Decimal)("orden").ToString).ToArray),
+                                           .Mordenes = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of Decimal)("orden").ToString).ToArray),
                                            .Msufijo = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of Decimal)("sufijo").ToString).ToArray),
                                            .Mpadres = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of String)("padre").ToString).ToArray),
                                            .Mcodigop = String.Join(", ", grupo.Select(Function(xr) xr.Field(Of String)("codigo").ToString).ToArray),

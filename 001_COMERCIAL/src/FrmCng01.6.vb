@@ -1,5 +1,5 @@
 Partial Public Class FrmCng01
-    ' InitializeComponent de la forma (faltaba): la disposición más simple de los controles
+    ' InitializeComponent de la forma: la disposición más simple de los controles
     ' declarados en FrmCng01.Designer.vb y FrmCng01.vb. Las columnas de los grids toman el nombre
     ' del campo de la tabla que muestran (DataPropertyName), como los lee el código.
 

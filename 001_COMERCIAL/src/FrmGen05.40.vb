@@ -1,4 +1,4 @@
-' Nombres que sólo usa FrmGen05 (Estado de pedidos) y que no están en las demás piezas.
+' Nombres que sólo usa FrmGen05 (Estado de pedidos).
 Partial Public Class FrmGen05
     Inherits System.Windows.Forms.Form
 

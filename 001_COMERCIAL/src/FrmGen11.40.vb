@@ -1,4 +1,4 @@
-' Nombres que sólo usa FrmGen11 (hoja de producto / etiquetas) y que no están en las demás piezas.
+' Nombres que sólo usa FrmGen11 (hoja de producto / etiquetas).
 Partial Public Class FrmGen11
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-' Diseño de FrmGen22 (Asignación de cupones a operarios): el InitializeComponent que faltaba, con
+' Diseño de FrmGen22 (Asignación de cupones a operarios): el InitializeComponent, con
 ' la distribución más sencilla de los controles que declaran sus piezas de diseñador.
 Partial Class FrmGen22
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-' Pieza que faltaba de FrmGen22: nombres que sólo usa esta forma y la creación de sus ayudantes.
+' Nombres que sólo usa FrmGen22 y la creación de sus ayudantes.
 Partial Public Class FrmGen22
     Inherits System.Windows.Forms.Form
 

@@ -42,7 +42,7 @@ Partial Public Class FrmGen22
                 .CodeType = Barcode.CODE128
             End With
 
-            If e.KeyChar = Chr(13) Then
+            If e.KeyChar = ControlChars.Cr Then
                 If txtCodOper.Text <> "" Then
                     ' Only codes made entirely of digits go on to be concatenated into the lookup
                     ' conditions.
@@ -102,7 +102,7 @@ Partial Public Class FrmGen22
                                     If fecha <= dtpFechaLab.Value Then
                                         ' Like the cancelled branch, this exits without clearing
                                         ' the scanned text.
-                                        MsgBox("El cupón que intenta introducir ya caducó", 48)
+                                        MsgBox("El cupón que intenta introducir ya caducó", MsgBoxStyle.Exclamation)
                                         Exit Sub
                                     End If
                                 End If

@@ -60,7 +60,7 @@ Partial Public Class FrmGen22
     End Sub
     Private Sub txtCuponCap_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCuponCap.KeyPress
         Try
-            If e.KeyChar = Chr(13) Then
+            If e.KeyChar = ControlChars.Cr Then
                 ' Apostrophes are doubled so a scanned code containing a quote stays inside the
                 ' SQL string literal.
                 Dim dtsCupon As DataTable = iCLSdevuelveDts.DevuelveDTS("folio,totalpza,nomoper,ident", "tblcapturaoper inner join tbloperarios on tblcapturaoper.idoperador=tbloperarios.idoperario inner join tblcupones on tblcapturaoper.cupones=tblcupones.id", "where cod_barra='" & txtCuponCap.Text.Replace("'", "''") & "'", 0).Tables(0)
@@ -163,7 +163,7 @@ Partial Public Class FrmGen22
     Private Sub dgvAsigna_KeyUp(sender As Object, e As KeyEventArgs) Handles dgvAsigna.KeyUp
         If e.KeyCode = Keys.Delete Then
             ' Style 36 is Yes/No buttons with a question icon, and 6 is the Yes result.
-            If MsgBox("Deseas eliminar el registro seleccionado", 36, Nothing) = 6 Then
+            If MsgBox("Deseas eliminar el registro seleccionado", 36, Nothing) = MsgBoxResult.Yes Then
                 dgvAsigna.Rows.RemoveAt(dgvAsigna.CurrentRow.Index)
             End If
         End If
@@ -176,7 +176,7 @@ Partial Public Class FrmGen22
     Private Sub dgvAsignacion_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvAsignacion.KeyDown
         Try
             If e.Control = True And e.KeyCode = Keys.C Then
-                If MsgBox("Desea Cancelar el registro seleccionado", 36, Nothing) = 6 Then
+                If MsgBox("Desea Cancelar el registro seleccionado", 36, Nothing) = MsgBoxResult.Yes Then
                     Dim iValor As Integer = dgvAsignacion.CurrentRow.Index
                     ' A "0" in column 8 marks a coupon not yet saved (assigned to an operator), so it
                     ' cannot be cancelled.
@@ -207,7 +207,7 @@ Partial Public Class FrmGen22
                     End If
                 End If
             ElseIf e.KeyCode = Keys.Delete Then
-                If MsgBox("Deseas Eliminar el registro seleccionado", 36, Nothing) = 6 Then
+                If MsgBox("Deseas Eliminar el registro seleccionado", 36, Nothing) = MsgBoxResult.Yes Then
                     ' A "0" in column 8 means there is nothing stored, so only the grid row is
                     ' removed; otherwise the capture of ident column 16 is deleted.
                     If dgvAsignacion(8, dgvAsignacion.CurrentRow.Index).Value <> "0" Then

@@ -8,7 +8,7 @@ Partial Public Class FrmGen22
         If Len(txtPwd.Text) > 0 Then
             ' Result 0 means authorized, 1 means no privileges, and any other value means a wrong
             ' password.
-            iint = iCLSLlenaControl.AutorizaProceso(txtPwd.Text, 6)
+            iint = iCLSLlenaControl.AutorizaProceso(txtPwd.Text, PROCESO_CIERRE)
 
             If iint = 0 Then
                 If rdbSemana.Checked Then

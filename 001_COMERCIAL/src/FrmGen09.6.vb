@@ -112,7 +112,7 @@ Partial Public Class FrmGen09
             'BORRA FILAS VACIAS
             ICLSLlenaControl.TrimDataGridView(dgvReporteProd)
 
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(144))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 144)
 
             ICLSLlenaControl.BloqueaControl(Me, False)
 
@@ -128,35 +128,35 @@ Partial Public Class FrmGen09
         ' Changing the view reruns the query, so the columns are rebuilt from fresh data rather
         ' than only being re-hidden.
         If datCargados = 1 Then
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(123))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 123)
             BuscarXBitacora()
         End If
     End Sub
 
     Private Sub rdoProdMol_Click(sender As Object, e As EventArgs) Handles rdoProdMol.Click
         If datCargados = 1 Then
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(4))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 4)
             BuscarXBitacora()
         End If
     End Sub
 
     Private Sub rdoProdMaMd_Click(sender As Object, e As EventArgs) Handles rdoProdMaMd.Click
         If datCargados = 1 Then
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(117))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 117)
             BuscarXBitacora()
         End If
     End Sub
 
     Private Sub rdoProdMP_Click(sender As Object, e As EventArgs) Handles rdoProdMP.Click
         If datCargados = 1 Then
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(5))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 5)
             BuscarXBitacora()
         End If
     End Sub
 
     Private Sub cmbàrdenesProd_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbàrdenesProd.KeyUp
         ' The message is set on every key release, but the query runs only on Enter.
-        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(125))
+        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 125)
 
         'SI PRESIONA ENTER BUSCA
         If e.KeyCode = Keys.Enter Then
@@ -168,7 +168,7 @@ Partial Public Class FrmGen09
 
     Private Sub cmbàrdenesProd_Leave(sender As Object, e As EventArgs) Handles cmbàrdenesProd.Leave
         If datCargados = 1 Then
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(111))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 111)
             ObtenerReporteSegPlan()
         End If
     End Sub
@@ -178,7 +178,7 @@ Partial Public Class FrmGen09
     ''' queries even while datCargados is 0.
     ''' </summary>
     Private Sub cmbàrdenesProd_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbàrdenesProd.SelectionChangeCommitted
-        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(119))
+        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 119)
         ObtenerReporteSegPlan()
     End Sub
 
@@ -197,7 +197,7 @@ Partial Public Class FrmGen09
 
     Private Sub chkTodosProcesos_CheckedChanged(sender As Object, e As EventArgs) Handles chkTodosProcesos.CheckedChanged
         If datCargados = 1 Then
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", CShort(138))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 138)
             BuscarXBitacora()
         End If
     End Sub
@@ -206,13 +206,13 @@ Partial Public Class FrmGen09
         Try
             ' Setting the flag to 0 first means radio and checkbox clicks made during the refresh
             ' start no query.
-            datCargados = CByte(0)
+            datCargados = 0
 
             ' DateAdd with "M" adds one calendar month to the server date and clamps to the last
             ' day of the month. For example, 31 Jan gives 28 or 29 Feb.
             dtpFechaFinProd.Text = DateAdd("M", 1, ICLSLlenaControl.FechaServer.Date)
 
-            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", CShort(9))
+            ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 9)
             ' The form is locked before the combo fill and the background start. It is unlocked at
             ' the end of BackgroundWorker2_RunWorkerCompleted.
             ICLSLlenaControl.BloqueaControl(Me, True)

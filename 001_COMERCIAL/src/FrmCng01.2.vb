@@ -57,8 +57,8 @@ Partial Public Class FrmCng01
         rutactual = FrmPrincipal.PRutaEmpresa
 
         'eliminamos el tabpage de Almacenes
-        Dim pagina As TabPage = CType(TabControl1.TabPages("tbpControlMails"), TabPage)
-        Dim pagina1 As TabPage = CType(TabControl1.TabPages("tbpAlmacenes"), TabPage)
+        Dim pagina As TabPage = TabControl1.TabPages("tbpControlMails")
+        Dim pagina1 As TabPage = TabControl1.TabPages("tbpAlmacenes")
 
         TabControl1.TabPages.Remove(TabControl1.TabPages("tbpControlMails"))
         TabControl1.TabPages.Remove(TabControl1.TabPages("tbpAlmacenes"))

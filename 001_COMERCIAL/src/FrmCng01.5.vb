@@ -27,7 +27,7 @@ Partial Public Class FrmCng01
                     ' (8+4+1) with value 4 gives 13 Mod 8 = 5, which is at least 4, so it is
                     ' checked. With value 2 it gives 13 Mod 4 = 1, so it is unchecked.
                     valor = CInt(dgvAutorProcesos.Rows(x).Cells("valor").Value)
-                    valor_2 = CInt(valor * 2)
+                    valor_2 = valor * 2
 
                     Dim resultado As Integer
                     ' A mask outside the Integer range makes CInt throw here.
@@ -47,7 +47,7 @@ Partial Public Class FrmCng01
 
     Private Sub dgvAutorProcesos_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvAutorProcesos.LostFocus
         If datCargados = 2 Then
-            If CInt(dgvAutorProcesos.RowCount) > 1 Then
+            If dgvAutorProcesos.RowCount > 1 Then
                 ' Moving the current cell ends a pending checkbox edit before the mask is rebuilt.
                 dgvAutorProcesos.CurrentCell = dgvAutorProcesos("descrip", 0)
                 AgregarAutorProcesos()
@@ -57,7 +57,7 @@ Partial Public Class FrmCng01
 
     Private Sub dgvAutorProcesos_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvAutorProcesos.SelectionChanged
         If datCargados = 1 Then
-            If CInt(dgvAutorProcesos.RowCount) > 0 Then
+            If dgvAutorProcesos.RowCount > 0 Then
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 2)
                 AgregarAutorProcesos()
             End If
@@ -92,7 +92,7 @@ Partial Public Class FrmCng01
 
     Private Sub dgvSubopera_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSubopera.SelectionChanged
         datCargados = 1
-        If CInt(dgvSubopera.RowCount) > 0 Then
+        If dgvSubopera.RowCount > 0 Then
             pnlMSN.Enabled = True
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 3)
             Dim cadena As String

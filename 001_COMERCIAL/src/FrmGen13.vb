@@ -326,7 +326,7 @@ Public Class FrmGen13
 
             ' Backspace or Delete drops the product list, the grid and the delivery date, so old
             ' results never stay next to an edited order number.
-            If CInt(e.KeyCode) = Keys.Back Or CInt(e.KeyCode) = Keys.Delete Then
+            If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
                 If cbOrdenProd.Items.Count > 0 Then
                     ICLSLlenaControl.LimpiaCombo(cbOrdenProd, dtOrdenProd)
                 End If
@@ -335,7 +335,7 @@ Public Class FrmGen13
                 dtÓrdenesProd.Clear()
                 dgvÓrdenesP.DataSource = dtÓrdenesProd
 
-            ElseIf CInt(e.KeyCode) = Keys.Enter Or CInt(e.KeyCode) = Keys.Return Then
+            ElseIf e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Return Then
                 ' A search starts only when the text is not empty.
                 If txtPedido.Text > "" Or txtPedido.Text <> Nothing Then
                     ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 9)

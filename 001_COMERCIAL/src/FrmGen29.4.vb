@@ -10,8 +10,8 @@ Partial Public Class FrmGen29
         Dim idPtoAnterior As Integer
         Try
             Dim font As New Font("Arial", 14, FontStyle.Bold)
-            cmbMes.Visible = CBool(1)
-            pnlGrafico.Visible = CBool(1)
+            cmbMes.Visible = True
+            pnlGrafico.Visible = True
             lblTitulo.Text = ""
             lblTitulo.Text = "Estatus de la orden de producción"
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -117,7 +117,7 @@ Partial Public Class FrmGen29
                     Next
                 End If
             Next
-            ChartEstadisticas.Visible = CBool(1)
+            ChartEstadisticas.Visible = True
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -135,13 +135,13 @@ Partial Public Class FrmGen29
     ''' </summary>
     Private Sub tsbCancela_Click(sender As Object, e As EventArgs) Handles tsbCancela.Click
         lblTitulo.Text = ""
-        pnlFiltro.Visible = CBool(0)
-        pnlMenu.Enabled = CBool(1)
-        rdoConsumos.Checked = CBool(1)
-        rdoEntregas.Checked = CBool(0)
-        rdoEstatus.Checked = CBool(0)
-        rdoPorcentaje.Checked = CBool(0)
-        rdoPorcentaje.Enabled = CBool(1)
+        pnlFiltro.Visible = False
+        pnlMenu.Enabled = True
+        rdoConsumos.Checked = True
+        rdoEntregas.Checked = False
+        rdoEstatus.Checked = False
+        rdoPorcentaje.Checked = False
+        rdoPorcentaje.Enabled = True
     End Sub
 
     Private Sub rdoPorcentaje_CheckedChanged(sender As Object, e As EventArgs) Handles rdoPorcentaje.CheckedChanged
@@ -150,7 +150,7 @@ Partial Public Class FrmGen29
 
     Private Sub rdoPorcentaje_Click(sender As Object, e As EventArgs) Handles rdoPorcentaje.Click
         ' The chart is hidden before the filter panel takes its place.
-        ChartEstadisticas.Visible = CBool(0)
+        ChartEstadisticas.Visible = False
         sTipo = "Avance"
         filtro()
     End Sub
@@ -162,9 +162,9 @@ Partial Public Class FrmGen29
         cmbMes2.Text = cmbMes2.Items(Month(Now) - 1)
         ' The current year must lie inside the nudAnio2 range, or setting Value throws.
         nudAnio2.Value = Now.Year
-        pnlMenu.Enabled = CBool(0)
-        pnlFiltro.Visible = CBool(1)
-        cmbMes.Visible = CBool(0)
+        pnlMenu.Enabled = False
+        pnlFiltro.Visible = True
+        cmbMes.Visible = False
         txtOrdIni.Clear()
         txtOrdFin.Clear()
         txtProdIni.Clear()
@@ -173,7 +173,7 @@ Partial Public Class FrmGen29
         txtProcFin.Clear()
 
         DtsReportes.Clear()
-        pnlGrafico.Visible = CBool(0)
+        pnlGrafico.Visible = False
         ChartEstadisticas.Series.Clear()
         Dim dt As DataTable = iclsDevuelveDts.DevuelveDTS("nombre", "procesos", "", 0).Tables(0)
         dgvProceso.Rows.Clear()

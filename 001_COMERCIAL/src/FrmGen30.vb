@@ -32,9 +32,9 @@ Public Class FrmGen30
         Dim variableCaja As String = ""
         ' Only the exact text "si" checks the box; any other first line leaves it unchecked.
         If sLine = "si" Then
-            chkVisializa.Checked = CBool(1)
+            chkVisializa.Checked = True
         Else
-            chkVisializa.Checked = CBool(0)
+            chkVisializa.Checked = False
         End If
 
         'Titulo

@@ -277,7 +277,7 @@ Public Class FrmGen07
   End Sub
 
   Private Sub letras(e As KeyPressEventArgs)
-    If e.KeyChar = Chr(13) Then
+    If e.KeyChar = ControlChars.Cr Then
       e.Handled = True
       SendKeys.Send("{TAB}")
     End If

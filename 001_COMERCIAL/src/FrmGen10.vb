@@ -97,7 +97,7 @@ Public Partial Class FrmGen10
 
     '// KeyPress pata TextBox //
     Private Sub txtCCliente_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCCliente.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -343,7 +343,7 @@ Public Partial Class FrmGen10
 
     '// KeyPress para el TextBox txtCProducto //
     Private Sub txtCProducto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCProducto.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -633,7 +633,7 @@ Public Partial Class FrmGen10
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Debe seleccionar por lo menos un estado a incluir.", 3)
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, 0)
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 

@@ -30,7 +30,7 @@ Public Class FrmGen15
                 Me.Close()
                 Exit Sub
             Else
-                MsgBox("Faltan datos por introducir", 48)
+                MsgBox("Faltan datos por introducir", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
         Catch x As Exception
@@ -82,7 +82,7 @@ Public Class FrmGen15
             CadConexion = Constructor.ConnectionString
             Me.SQLCon = New SqlClient.SqlConnection(CadConexion)
             SQLCon.Open()
-            MsgBox("La conexión ocurrio de forma satisfactoria", 64)
+            MsgBox("La conexión ocurrio de forma satisfactoria", MsgBoxStyle.Information)
         Catch x As Exception
             MessageBox.Show("Error al intentar la Conexión")
         Finally

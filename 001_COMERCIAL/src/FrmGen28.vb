@@ -144,7 +144,7 @@ Public Class FrmGen28
                     ' The filter below uses id_auto, not the folio number. The two agree only
                     ' because id_auto was assigned in orden order.
                     If CInt(folioIni) > CInt(folioFin) Then
-                        MsgBox("La orden de producción de inicio no debe ser mayor a la orden de producción final", 64)
+                        MsgBox("La orden de producción de inicio no debe ser mayor a la orden de producción final", MsgBoxStyle.Information)
                         Exit Sub
                     End If
 
@@ -169,7 +169,7 @@ Public Class FrmGen28
 
                 If rdbFolio.Checked Then
                     If dgvFuente.Rows.Count = 0 Then
-                        MsgBox("No existen elementos en la colección", 0)
+                        MsgBox("No existen elementos en la colección", MsgBoxStyle.OkOnly)
                         Exit Sub
                     End If
 

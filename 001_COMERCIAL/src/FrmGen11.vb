@@ -13,7 +13,7 @@ Public Class FrmGen11
     ''' <summary>
     ''' The form is disposed and closed once its window handle is gone.
     ''' </summary>
-    Private Sub FrmGen10_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmGen11_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         If Not Me.Disposing Then Me.Dispose()
         If Not Me.Disposing AndAlso Not Me.IsDisposed Then Me.Close()
     End Sub

@@ -18,7 +18,7 @@ Public Class FrmGen11
         If Not Me.Disposing AndAlso Not Me.IsDisposed Then Me.Close()
     End Sub
 
-    Private Sub FrmRpt02_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmGen11_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             iclsConfiguraControl.InicializaForm(Me, "Reportes")
             Me.BackColor = SystemColors.Control

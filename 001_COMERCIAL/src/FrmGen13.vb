@@ -28,7 +28,7 @@ Public Class FrmGen13
         End Try
     End Sub
 
-    Private Sub FrmNuevo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmGen13_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             'ruta que se envio
             rutactual = FrmPrincipal.PRutaEmpresa

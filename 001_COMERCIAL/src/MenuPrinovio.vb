@@ -54,7 +54,7 @@ Public Class MenuPrinovio
         End Try
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub MenuPrinovio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ICLSConfiguraControl.InicializaForm(Me, "Accesos directos")   'Se le pasan por parámetros los datos al método para que nos configure la Form de acuerdo a los permisos del usuario
             '==Invoca al Método que Desactiva los Controles del Formulario mientras Carga la información.

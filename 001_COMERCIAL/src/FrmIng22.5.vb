@@ -3,8 +3,8 @@ Partial Public Class FrmIng22
 
     Private Sub resize_control(ByVal pnl As Panel)
         Dim tmrx, tmry As Double
-        tmrx = CDbl(0)
-        tmry = CDbl(0)
+        tmrx = 0
+        tmry = 0
         ' CW and CH hold the size from the previous call; on the first call they are zero, so
         ' nothing is scaled and the size is only recorded.
         If CW <> 0 Or CH <> 0 Then
@@ -29,7 +29,7 @@ Partial Public Class FrmIng22
     Private Sub TxtPzaxBulto_KeyUp(sender As Object, e As KeyEventArgs) Handles TxtPzaxBulto.KeyUp
         Dim pzasBulto As Double
         If Double.TryParse(TxtPzaxBulto.Text, pzasBulto) Then
-            If pzasBulto > CDbl(0) Then
+            If pzasBulto > 0 Then
                 If pzasBulto <= Convert.ToDouble(IIf(TxtTotalProducir.Text = "", 0, TxtTotalProducir.Text)) Then
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 3)
                     ' Rounded up so the last bundle may be partial, e.g. 1000 pieces at 300 per

@@ -273,7 +273,7 @@ Partial Public Class FrmRptDsj03
                             Cadena = "0"
                         Else
                             If opcion = "B" Then
-                                Cadena = CBool(0)
+                                Cadena = False
                             End If
                         End If
                     End If
@@ -289,7 +289,7 @@ Partial Public Class FrmRptDsj03
                     Cadena = "0"
                 Else
                     If opcion = "B" Then
-                        Cadena = CBool(-1)
+                        Cadena = True
                     Else
                         If opcion = "D" Then
                             Cadena = " / / "

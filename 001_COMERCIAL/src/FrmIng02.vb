@@ -33,7 +33,7 @@ Public Class FrmIng02
     Private Sub DgvMaquinas_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvMaquinas.KeyDown
         If DgvMaquinas.CurrentRow Is Nothing Then Exit Sub
         iclsManttoTablas.clave = DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value
-        If e.KeyCode = 46 And DgvMaquinas.CurrentCell.ColumnIndex > 0 Then
+        If e.KeyCode = Keys.Delete And DgvMaquinas.CurrentCell.ColumnIndex > 0 Then
             If DgvMaquinas.RowCount > 0 Then
                 iclsLlenaControl.Mensaje(LblInfo, imgInfo, "Eliminar registro", 1)
                 imgInfo.Focus()
@@ -47,7 +47,7 @@ Public Class FrmIng02
     End Sub
     Private Sub elimina()
         Try
-            If MsgBox("¿Deseas eliminar definitivamente el centro de trabajo seleccionado?", vbYesNo, Nothing) = 6 Then
+            If MsgBox("¿Deseas eliminar definitivamente el centro de trabajo seleccionado?", vbYesNo, Nothing) = MsgBoxResult.Yes Then
                 Dim Clave As String, Band As String
                 Clave = Trim(DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value).Replace("'", "''")
 
@@ -81,7 +81,7 @@ Public Class FrmIng02
     Private Sub baja()
         Try
             If DgvMaquinas.RowCount > 0 Then
-                If MsgBox("Deseas dar de baja el centro de trabajo seleccionado", MsgBoxStyle.YesNo, Nothing) = 6 Then
+                If MsgBox("Deseas dar de baja el centro de trabajo seleccionado", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
                     Dim clave As String, Band As String
 
                     clave = DgvMaquinas.Item(0, DgvMaquinas.CurrentRow.Index).Value.ToString.Trim

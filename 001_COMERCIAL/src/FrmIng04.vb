@@ -75,7 +75,7 @@ Public Class FrmIng04
                         contador = contador + 1
                     Else
 
-                        mensajeAdvertencia = mensajeAdvertencia & dgvMaquinas.Item("clave", fila).Value & " " & dgvMaquinas.Item("maquinas", fila).Value & Chr(13)
+                        mensajeAdvertencia = mensajeAdvertencia & dgvMaquinas.Item("clave", fila).Value & " " & dgvMaquinas.Item("maquinas", fila).Value & ControlChars.Cr
                     End If
                 End If
             Next
@@ -87,7 +87,7 @@ Public Class FrmIng04
             LblInfo.Focus()
 
             If mensajeAdvertencia <> "" Then
-                MsgBox("Los siguientes centros de trabajo no se pudieron agregar a los grupos debido a que ya están asignados: " & Chr(13) & mensajeAdvertencia, MsgBoxStyle.Exclamation)
+                MsgBox("Los siguientes centros de trabajo no se pudieron agregar a los grupos debido a que ya están asignados: " & ControlChars.Cr & mensajeAdvertencia, MsgBoxStyle.Exclamation)
             End If
 
             ' Ticks are cleared after saving so that FormClosing does not warn about them.

@@ -58,7 +58,7 @@ Public Class FrmIng05
         End If
     End Sub
     Private Sub txtCProducto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCProducto.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
             Exit Sub
         End If
@@ -121,7 +121,7 @@ Public Class FrmIng05
         End If
     End Sub
     Private Sub txtCMolde_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCMolde.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
             Exit Sub
         End If
@@ -190,7 +190,7 @@ Public Class FrmIng05
         End If
     End Sub
     Private Sub txtCMaquina_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCMaquina.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
             Exit Sub
         End If
@@ -811,7 +811,7 @@ Public Class FrmIng05
 
         If bGuardar = True Then
             ' Style 4 shows Yes/No buttons, and a result of 7 is No, which cancels the close.
-            If MsgBox("Deseas salir del módulo sin guardar cambios", 4) = 7 Then
+            If MsgBox("Deseas salir del módulo sin guardar cambios", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 e.Cancel = True
             End If
         End If

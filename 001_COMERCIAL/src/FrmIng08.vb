@@ -258,7 +258,7 @@ Public Class FrmIng08
     End Sub
 
     Private Sub txtConProducto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConProducto.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SendKeys.Send("{TAB}")
         End If
     End Sub

@@ -420,7 +420,7 @@ Public Class FrmIng11
                      txtmerma.Text <> Mid(DgvProceso(3, DgvProceso.CurrentRow.Index).Value, 1, DgvProceso(3, DgvProceso.CurrentRow.Index).Value.ToString.Length - 1) Or _
                      txtSecuencia.Text <> DgvProceso(5, DgvProceso.CurrentRow.Index).Value Then
                         ' 7 is the value MsgBox returns for No; answering No cancels the close.
-                        If MsgBox("Deseas salir del módulo sin guardar cambios", MsgBoxStyle.YesNo) = 7 Then
+                        If MsgBox("Deseas salir del módulo sin guardar cambios", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                             e.Cancel = True
                             Exit Sub
                         End If

@@ -199,7 +199,7 @@ Partial Public Class FrmIng13
             Else
                 ' Style 48 is the exclamation icon. The grid stays empty because it was cleared
                 ' above.
-                MsgBox("El producto no cuenta con estructura", 0 + 48)
+                MsgBox("El producto no cuenta con estructura", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)

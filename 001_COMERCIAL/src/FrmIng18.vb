@@ -28,9 +28,9 @@ Public Class FrmIng18
     End Sub
 
     Private Sub txtBusquedaMolde_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBusquedaMolde.KeyDown
-        ' 114 is Keys.F3. The flag is set before the search and the TAB, so the LostFocus that the
+        ' The flag is set before the search and the TAB, so the LostFocus that the
         ' TAB raises skips the lookup by typed code.
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             BbanderaF3Moldes = 1
             Call ConsultaMoldes()
             SendKeys.Send("{TAB}")
@@ -108,7 +108,7 @@ Public Class FrmIng18
     End Sub
 
     Private Sub txtBusquedaProductos_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBusquedaProductos.KeyDown
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             BbanderaF3Productos = 1
             Call ConsultaProductos()
             SendKeys.Send("{TAB}")

@@ -183,7 +183,7 @@ Public Class FrmIng20
             ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Espere un momento... Proceso activo", 2)
             ICLSLlenaControl.BloqueaControl(Me, True)
             ' The export runs on the UI thread and blocks it until it returns.
-            resultadoO = IClsAutomatizacionOffice.ExportarGridAExcel(dgvMolMaq, "Productos Con y Sin Estructura", "", "Fecha de impresión de Reporte:" & Chr(13) & Chr(10) & FormatDateTime(Now, DateFormat.GeneralDate), "")
+            resultadoO = IClsAutomatizacionOffice.ExportarGridAExcel(dgvMolMaq, "Productos Con y Sin Estructura", "", "Fecha de impresión de Reporte:" & ControlChars.CrLf & FormatDateTime(Now, DateFormat.GeneralDate), "")
             If resultadoO = ClsAutomatizacionOffice.ERROREXPORTAR Then
                 MessageBox.Show("La exportación se no pudo realizó")
             ElseIf resultadoO = ClsAutomatizacionOffice.NOHAYEXCEL Then

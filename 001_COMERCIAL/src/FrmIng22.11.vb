@@ -94,7 +94,7 @@ Partial Public Class FrmIng22
                 iAcum = decCantidad
             End If
             If columna = num_piezas.Index Then
-                If Char.IsDigit(chcar) = True Or chcar = ChrW(8) Then
+                If Char.IsDigit(chcar) = True Or chcar = ControlChars.Back Then
                     If chcar = ChrW(Keys.Enter) Then
                         e.Handled = False
                     End If

@@ -86,7 +86,7 @@ Public Class FrmRh01
     End Sub
 
     Private Sub txtCodigoM_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoM.KeyDown
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             BbanderaF3 = BANDERA_FINGRID
             Call ConsultaMaquina()
             SendKeys.Send("{TAB}")
@@ -96,7 +96,7 @@ Public Class FrmRh01
     End Sub
 
     Private Sub txtCodigoM_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoM.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub

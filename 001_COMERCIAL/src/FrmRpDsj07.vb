@@ -140,7 +140,7 @@ Public Class FrmRpDsj07
     End Sub
     Private Sub txtCodOperIni_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodOperIni.KeyPress
         ' Enter is turned into Tab, so leaving the box runs the lookup in LostFocus.
-        If e.KeyChar = Chr(13) Then SendKeys.Send("{TAB}")
+        If e.KeyChar = ControlChars.Cr Then SendKeys.Send("{TAB}")
     End Sub
     Private Sub enter1(ByVal txtCod As TextBox, ByVal txtNom As TextBox)
         ' The lookup returns the text "NULL" when no operator matches. The name and the operator id
@@ -370,7 +370,7 @@ Public Class FrmRpDsj07
             End If
 
             ' Tabs spread the header text across separate spreadsheet cells.
-            iTemp = ogdatin.ExportarGridAExcel(dgAdicional, "Reporte Eficiencias y Pago", "", "Fecha de impresión de Reporte:" & Chr(9) & FormatDateTime(Now(), DateFormat.GeneralDate), sRange & Chr(9) & Chr(9) & Chr(9) & Chr(9) & dtpFechaI.Value & Chr(9) & Chr(9) & Chr(9) & Chr(9) & dtpFechaF.Value)
+            iTemp = ogdatin.ExportarGridAExcel(dgAdicional, "Reporte Eficiencias y Pago", "", "Fecha de impresión de Reporte:" & ControlChars.Tab & FormatDateTime(Now(), DateFormat.GeneralDate), sRange & ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & dtpFechaI.Value & ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & ControlChars.Tab & dtpFechaF.Value)
 
             If iTemp = ClsAutomatizacionOffice.ERROREXPORTAR Then
                 MsgBox("Error al tratar de exportar a MS Excel")

@@ -193,10 +193,10 @@ Partial Public Class FrmRptDsj03
             xlsHoja.Range(xlsHoja.Cells(6, 3), xlsHoja.Cells(6, iColActiTkt)).BorderAround(, Excel.XlBorderWeight.xlThin, 40)
             xlsHoja.Range(xlsHoja.Cells(4, 4), xlsHoja.Cells(4, iColActiTkt)).Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(0, 244, 0))
 
-            ' Chr(10) puts the date on its own line inside the same cell.
-            xlsHoja.Cells(4, 1) = "Fecha de impresión de Reporte:" & New String(Chr(10), 1) & FormatDateTime(Now, DateFormat.ShortDate)
+            ' ControlChars.Lf puts the date on its own line inside the same cell.
+            xlsHoja.Cells(4, 1) = "Fecha de impresión de Reporte:" & New String(ControlChars.Lf, 1) & FormatDateTime(Now, DateFormat.ShortDate)
 
-            xlsHoja.Cells(5, 1) = "Periodo del" & New String(Chr(10), 1) & dtpFechaI.Value & "  al " & New String(Chr(10), 1) & dtpFechaF.Value
+            xlsHoja.Cells(5, 1) = "Periodo del" & New String(ControlChars.Lf, 1) & dtpFechaI.Value & "  al " & New String(ControlChars.Lf, 1) & dtpFechaF.Value
             ' Data starts on row 9, directly below the header row 8. iAuxRenP_TKT marks the first
             ' row of the current operator's block.
             iAuxRen = iAuxRen + 1

@@ -15,7 +15,7 @@ Partial Public Class FrmRptDsj03
         Do While i < 13
             ' With FirstDayOfWeek 2 (Monday), Weekday returns 1 for Monday through 7 for Sunday,
             ' so sDia(0) must hold Monday's header text.
-            sDiaC = Weekday(dFecha, 2)
+            sDiaC = Weekday(dFecha, FirstDayOfWeek.Monday)
 
             If sDiaC = 8 Then
                 sDiaC = 1
@@ -83,7 +83,7 @@ Partial Public Class FrmRptDsj03
             ' with the chosen date's weekday.
             Do While i < 9
                 sFechaE = DateAdd(DateInterval.Day, i - 2, dtpFechaI.Value)
-                sDiaC = Weekday(sFechaE, 2)
+                sDiaC = Weekday(sFechaE, FirstDayOfWeek.Monday)
 
                 If sDiaC = 8 Then
                     sDiaC = 1

@@ -160,7 +160,7 @@ Partial Class FrmRptIng24
                 cmbFolioInicio.SelectedIndex = 0
             Else
                 ' 64 is the Information icon style for MsgBox.
-                MsgBox("No existen Órdenes de producción", 64)
+                MsgBox("No existen Órdenes de producción", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)

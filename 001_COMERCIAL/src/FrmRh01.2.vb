@@ -1,5 +1,5 @@
 Partial Class FrmRh01
-    ' Nombres que sólo usa esta forma (gaps/own.md C: FrmRh01).
+    ' Nombres que sólo usa esta forma.
     Private Const CNT_CERO As Integer = 0
     Private Const CNT_UNO As Integer = 1
     Private Const CNT_DOS As Integer = 2

@@ -1,6 +1,6 @@
 Partial Public Class frmRptCopper
 
-    ''' <summary>Tipos de mensaje de esta pantalla (own.md): en proceso, limpiar, sin resultado.</summary>
+    ''' <summary>Tipos de mensaje de esta pantalla: en proceso, limpiar, sin resultado.</summary>
     Private Enum Estatus As Short
         Vacio = 0
         Falso = 2

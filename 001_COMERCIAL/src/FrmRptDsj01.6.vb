@@ -1,4 +1,4 @@
-' Pieza que faltaba de FrmRptDsj01: argumentos de la búsqueda F3 de operarios.
+' Argumentos de la búsqueda F3 de operarios.
 Partial Public Class FrmRptDsj01
     Inherits System.Windows.Forms.Form
 

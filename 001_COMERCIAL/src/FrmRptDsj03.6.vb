@@ -1,4 +1,4 @@
-' Pieza que faltaba de FrmRptDsj03: filtros activos de operario y proceso, el modo de consulta y
+' Filtros activos de operario y proceso, el modo de consulta y
 ' la creación de sus ayudantes.
 Partial Public Class FrmRptDsj03
     Inherits System.Windows.Forms.Form

@@ -170,7 +170,7 @@ Partial Public Class FrmRpCos01
     ''' read orden+folio "-&gt;" tipodoc, with "_" and the series added when there is one. For
     ''' example, order 15, folio A, series B gives "15A-&gt;P_B".
     ''' </summary>
-    Private Sub validaràrdenes()
+    Private Sub validarOrdenes()
 
         Dim dtràreas As New DataTable
         Dim dtord As New DataTable

@@ -172,7 +172,7 @@ Partial Public Class FrmRpCos01
     ''' </summary>
     Private Sub validarOrdenes()
 
-        Dim dtràreas As New DataTable
+        Dim dtOrdenesOP As New DataTable
         Dim dtord As New DataTable
 
         Try
@@ -184,17 +184,17 @@ Partial Public Class FrmRpCos01
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtord = iCLSdevuelveDts.DevuelveDTS("IIF(p.seriedoc='',RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)),RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc))) as folio,p.orden,p.tipodoc,p.ident ident", "planea_produccion p inner join MGW10010 m on p.cidmovim01 = m.CIDMOVIM01 inner join MGW10008 d on m.CIDDOCUM01 = d.CIDDOCUM01", "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'P' and d.CIDCONCE01 = " & sIdConcep & " ORDER BY p.ident", 0).Tables(0)
-                dtràreas = iCLSdevuelveDts.DevuelveDTS("IIF(p.seriedoc='',RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)),RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc))) as folio,p.orden,p.tipodoc,p.ident", "planea_produccion p", "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.ident", 0).Tables(0)
+                dtOrdenesOP = iCLSdevuelveDts.DevuelveDTS("IIF(p.seriedoc='',RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)),RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc))) as folio,p.orden,p.tipodoc,p.ident", "planea_produccion p", "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.ident", 0).Tables(0)
             Else
                 dtord = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (p.seriedoc='' or p.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio,p.orden,p.tipodoc,p.ident ident", "planea_produccion p inner join admMovimientos m on p.cidmovim01 = m.CIDMOVIMIENTO inner join admDocumentos d on m.CIDDOCUMENTO = d.CIDDOCUMENTO", "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'P' and d.CIDCONCEPTODOCUMENTO = " & sIdConcep & " ORDER BY p.orden", 0).Tables(0)
-                dtràreas = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (p.seriedoc='' or p.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio,p.orden,p.tipodoc,p.ident", "planea_produccion p", "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.orden", 0).Tables(0)
+                dtOrdenesOP = iCLSdevuelveDts.DevuelveDTS("CASE WHEN (p.seriedoc='' or p.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc)) ELSE RTRIM(LTRIM(STR(p.orden)+p.folio))+'->'+RTRIM(LTRIM(p.tipodoc))+'_'+RTRIM(LTRIM(p.seriedoc)) END as folio,p.orden,p.tipodoc,p.ident", "planea_produccion p", "WHERE p.seccion=1 AND p.padre='0' and p.tipodoc = 'OP' ORDER BY p.orden", 0).Tables(0)
             End If
 
 
             ' Merging and then sorting by orden mixes both kinds of order together. Each ToTable
             ' call makes its own table, so the grid and the combo do not share rows.
-            dtràreas.Merge(dtord)
-            Dim dvFolOP As New DataView(dtràreas)
+            dtOrdenesOP.Merge(dtord)
+            Dim dvFolOP As New DataView(dtOrdenesOP)
 
             dvFolOP.Sort = " orden ASC"
 

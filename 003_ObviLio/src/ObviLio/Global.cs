@@ -2,7 +2,7 @@ namespace ObviLio
 {
     /// <summary>
     /// Hidden numbers of the protection layer used by FrmCng03. A name is not its value: the
-    /// values are not in the sources and none is given here (see gaps/protection.md).
+    /// values are not in the sources and none is given here.
     /// </summary>
     static class Global
     {

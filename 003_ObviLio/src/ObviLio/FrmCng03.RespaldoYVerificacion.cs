@@ -5,7 +5,7 @@ using System.Threading;
 
 namespace ObviLio
 {
-    // The two stage handlers FrmCng03.Designer.cs wires and FrmCng03.cs lacks, written in the
+    // The two stage handlers FrmCng03.Designer.cs wires, written in the
     // pattern of the other stages: bwLA -> bwCR, and the structure check bwVE that sets BANDERA2.
     public partial class FrmCng03
     {

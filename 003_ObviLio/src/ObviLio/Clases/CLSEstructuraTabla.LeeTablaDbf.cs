@@ -6,7 +6,7 @@ using System.Text;
 
 namespace ObviLio.Clases
 {
-    // The two members ConsultaVersion calls and CLSEstructuraTabla.cs lacks.
+    // The two members ConsultaVersion calls.
     partial class CLSEstructuraTabla
     {
         /// <summary>

@@ -6,7 +6,7 @@ using System.Windows.Forms;
 
 namespace ObviLio.Clases
 {
-    // The members ConsultaVersion.cs and FrmCng03.cs call and ConsultaVersion.cs lacks.
+    // The members ConsultaVersion.cs and FrmCng03.cs call.
     partial class ConsultaVersion
     {
         //RESPALDA LAS TABLAS DE TEKNOPROD: the same job as RESPALDATABLASRENVORO, under the name FrmCng03 uses

@@ -1,4 +1,4 @@
-' Declaraciones del SDK del sistema administrativo (el módulo SDK_ADMW que faltaba).
+' Declaraciones del SDK del sistema administrativo.
 ' Las funciones pasan a HostSdk.SdkAdmw (stubs/hostsdk), la biblioteca que aquí está en
 ' lugar de la del sistema anfitrión. Las estructuras son las que el código llena.
 Public Module SDK_ADMW

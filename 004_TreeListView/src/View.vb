@@ -72,7 +72,7 @@ Public MustInherit Class View
             End If
         End Set
     End Property
-    Private mSelectedColor As Color = Color.FromArgb(CType(192, Byte), CType(192, Byte), CType(255, Byte))
+    Private mSelectedColor As Color = Color.FromArgb(192, 192, 255)
 
     <System.ComponentModel.DefaultValue(GetType(System.Drawing.Color), "Window")> _
     Public Property BackColor() As System.Drawing.Color

@@ -62,7 +62,7 @@ Public Class CLSdevuelveDts
                     sqlcomm = "SELECT " & campos & " From " & tabla & " " & condicion
                 End If
 
-                sqlcomm = "SET TRANSACTION ISOLATION LEVEL READ UNCOMMITTED;" & Chr(13) & sqlcomm
+                sqlcomm = "SET TRANSACTION ISOLATION LEVEL READ UNCOMMITTED;" & ControlChars.Cr & sqlcomm
                 Dim drw As New SqlClient.SqlCommand(sqlcomm, OdbConnection.SQLConnection)
                 drw.CommandTimeout = 90000
                 adapter.SelectCommand = drw

@@ -382,7 +382,7 @@ Public Class CLSDocumento
             Case Is > 0
                 Dim Str1 As New Compatibility.VB6.FixedLengthString(256)
 
-                Str1.Value = New String(Chr(0), 81)
+                Str1.Value = New String(ControlChars.NullChar, 81)
                 SDK_ADMW.fError(mensaje, Str1.Value, 256)
 
                 getMessage = Str1.Value.Trim

@@ -219,12 +219,12 @@ Partial Public Class ClsFuncionesTK
                                     dts.Rows(z).Item("Producto") = Trim(nombre)
                                     dts.Rows(z).Item("ID_MOLDE") = CType(id_molde, Integer)
                                     dts.Rows(z).Item("LINEAS") = CType(lineas, Integer)
-                                    dts.Rows(z).Item("RH") = CType(rh, Double)
+                                    dts.Rows(z).Item("RH") = rh
                                     dts.Rows(z).Item("PROCESO") = Trim(proceso)
                                     dts.Rows(z).Item("N_OPTIMO") = CType(n_optimo, Integer)
-                                    dts.Rows(z).Item("PESO_U") = CType(peso_u, Double)
-                                    dts.Rows(z).Item("PESO_C") = CType(peso_c, Double)
-                                    dts.Rows(z).Item("RANGO") = CType(Rango, Double)
+                                    dts.Rows(z).Item("PESO_U") = peso_u
+                                    dts.Rows(z).Item("PESO_C") = peso_c
+                                    dts.Rows(z).Item("RANGO") = Rango
                                     dts.Rows(z).Item("CANTIDAD_U") = Convert.ToDouble(cantidadHija)
                                     dts.Rows(z).Item("EXPLOSION") = True
 

@@ -322,7 +322,7 @@ Partial Public Class ClsFuncionesSDK
             lote = "Pedido"
         End If
 
-        idDocto = CType(SDK_PRO.fAltaDoctoPROParcialTara(DataDocto, DataMovto), Integer)
+        idDocto = SDK_PRO.fAltaDoctoPROParcialTara(DataDocto, DataMovto)
         ' A new local instance is used here instead of the class-level iClsManttoTablas.
         Dim iClsManttoTablas As ClsManttoTablas
         If idDocto > 0 Then

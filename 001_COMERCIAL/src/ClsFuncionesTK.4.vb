@@ -331,7 +331,7 @@ Partial Public Class ClsFuncionesTK
                                         nombreProd = Trim(ICLSdevuelveDts.DevuelveValor("ProductName", "orgProduct", " Where ProductID=" & idprodu1, "S"))
                                     End If
 
-                                    Call MessageBox.Show("El producto: " & nombreProd & Chr(13) & "No tiene un proceso asignado")
+                                    Call MessageBox.Show("El producto: " & nombreProd & ControlChars.Cr & "No tiene un proceso asignado")
                                 End If
                             Else
                                 ' idproduto1 is a String. This round-trips it through Integer
@@ -348,7 +348,7 @@ Partial Public Class ClsFuncionesTK
                                     Wnombre = Trim(ICLSdevuelveDts.DevuelveValor("ProductName", "orgProduct", " Where ProductID=" & idproduto1, "S"))
                                 End If
 
-                                Call MessageBox.Show("No Existe la estructura optima. Del producto: " & Wnombre & Chr(13) & "Comunicarlo a su área de Ingenieria")
+                                Call MessageBox.Show("No Existe la estructura optima. Del producto: " & Wnombre & ControlChars.Cr & "Comunicarlo a su área de Ingenieria")
 
                             End If
 

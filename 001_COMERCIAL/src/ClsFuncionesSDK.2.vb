@@ -619,7 +619,7 @@ Partial Public Class ClsFuncionesSDK
                     If lngError <> 0 Then
                         If OdbConnection.sTransac.Contains("%") Then
                             Dim sMensaje As New VB6.FixedLengthString(512)
-                            sMensaje.Value = New String(ChrW(0), 512)
+                            sMensaje.Value = New String(ControlChars.NullChar, 512)
                             SDK_ADMW.fError(lngError, sMensaje.Value, 512)
                             Dim sLinea As String = "El Código de Producto: " & codProd & " " & sMensaje.Value & vbCr
                             OdbConnection.sTransac &= sLinea

@@ -29,7 +29,7 @@ Partial Public Class ClsFuncionesSDK
 
         FaltanEspacios = aTamanio - Len(Trim(aCadena)) - 1
 
-        aCadena = Trim(aCadena) & Strings.Left(aEspacios, FaltanEspacios) & Chr(0)
+        aCadena = Trim(aCadena) & Strings.Left(aEspacios, FaltanEspacios) & ControlChars.NullChar
 
         f_RellenaConBlancos = aCadena
 
@@ -43,7 +43,7 @@ Partial Public Class ClsFuncionesSDK
 
         Dim aNueva As String
 
-        aNueva = Replace(aCadena, Chr(0), " ")
+        aNueva = Replace(aCadena, ControlChars.NullChar, " ")
 
         f_QuitaCaracterNulo = Trim(aNueva)
 
@@ -60,7 +60,7 @@ Partial Public Class ClsFuncionesSDK
 
         Cadena = Trim(pCadena)
 
-        Caracter = InStr(Cadena, Chr(0))
+        Caracter = InStr(Cadena, ControlChars.NullChar)
 
         If Caracter > 0 Then
             Cadena = Mid(Cadena, 1, Caracter - 1)
@@ -84,7 +84,7 @@ Partial Public Class ClsFuncionesSDK
 
         aEspacios = Space(aTamanio)
 
-        aCadena = aCadena & Strings.Left(aEspacios, aTamanio - Len(aCadena) - 1) & Chr(0)
+        aCadena = aCadena & Strings.Left(aEspacios, aTamanio - Len(aCadena) - 1) & ControlChars.NullChar
 
     End Sub
 

@@ -47,7 +47,7 @@ Public Class CLSConfiguraControl
             End With
         End If
 
-        If cargaMiDT = CByte(cFND_muestraMiDT) OrElse miDT IsNot Nothing Then 'si se carga datatable
+        If cargaMiDT = cFND_muestraMiDT OrElse miDT IsNot Nothing Then 'si se carga datatable
             FrmGen002_Busquedas.cargaMiDT = cFND_cargaMiDT
             ' dt is only assigned in this branch; otherwise the popup's dt is left untouched.
             FrmGen002_Busquedas.dt = miDT
@@ -67,7 +67,7 @@ Public Class CLSConfiguraControl
         formulario.ForeColor = SystemColors.WindowText
         formulario.FormBorderStyle = cFrm_form001FrmBorderStyle
         formulario.MaximizeBox = cFrm_form001maximizebox
-        formulario.MinimizeBox = CBool(cFrm_form001minimizebox)
+        formulario.MinimizeBox = cFrm_form001minimizebox
         formulario.Text = FrmPrincipal.PNomEmpresa & " -->:: " & formNombre
         formulario.Icon = My.Resources.produccionico
         ' Untyped under Option Strict Off, so these are Object and the arithmetic below is
@@ -76,8 +76,8 @@ Public Class CLSConfiguraControl
         center1 = Screen.PrimaryScreen.WorkingArea.Width
         center2 = Screen.PrimaryScreen.WorkingArea.Height
         ' / gives a Double that is rounded to Integer when the Point is built.
-        formulario.Location = New System.Drawing.Point((center1 - formulario.Width) / CInt(cFrm_form002Entero), (center2 - formulario.Height) / CInt(cFRm_form002EnteroDos))
-        formulario.Visible = CBool(cFrm_form003BooleanTrue)
+        formulario.Location = New System.Drawing.Point((center1 - formulario.Width) / cFrm_form002Entero, (center2 - formulario.Height) / cFRm_form002EnteroDos)
+        formulario.Visible = cFrm_form003BooleanTrue
 
     End Sub
 #End Region 'listo
@@ -94,11 +94,11 @@ Public Class CLSConfiguraControl
         nodopadre.Text = "Opciones"
         trvOpciones.Nodes.Add(nodopadre)
 
-        For I = 0 To (menuOpciones.Items.Count - CInt(cFND_ObtenerDato001Entero))
+        For I = 0 To (menuOpciones.Items.Count - cFND_ObtenerDato001Entero)
             ArbolOpciones = nodopadre.Nodes.Add(menuOpciones.Items(I).Text)
             ArbolOpciones.Name = menuOpciones.Items(I).Name
             If buscaOpcion(arreglo, ArbolOpciones.Name) > CByte(cFND_ObtenerDato002Entero) Then
-                ArbolOpciones.Checked = CBool(cFND_ObtenerDato003EnteroTrue)
+                ArbolOpciones.Checked = cFND_ObtenerDato003EnteroTrue
             End If
             ' Every top-level menu item must be a ToolStripMenuItem, or CType throws.
             miSubMenu = CType(menuOpciones.Items(I), ToolStripMenuItem)
@@ -115,7 +115,7 @@ Public Class CLSConfiguraControl
         Dim ArbolHijo As TreeNode
         Dim mimiSubMenu As ToolStripMenuItem
         Dim miseparador As New ToolStripSeparator
-        Dim HIJOS As Integer = (HijoToolStripMenuItem.DropDownItems.Count - CInt(cFND_ObtenerDato004Entero))
+        Dim HIJOS As Integer = (HijoToolStripMenuItem.DropDownItems.Count - cFND_ObtenerDato004Entero)
         For subi = cFND_EstablecerPermisosCero To HIJOS
             ' Items with empty text, such as separators, get no node and are never cast below.
             If HijoToolStripMenuItem.DropDownItems(subi).Text <> "" Then
@@ -123,7 +123,7 @@ Public Class CLSConfiguraControl
                 ArbolHijo.Name = HijoToolStripMenuItem.DropDownItems(subi).Name
 
                 If buscaOpcion(arreglo, ArbolHijo.Name) > CByte(cFND_ObtenerDato005Entero) Then
-                    ArbolHijo.Checked = CBool(cFND_ObtenerDato006EnteroTrue)
+                    ArbolHijo.Checked = cFND_ObtenerDato006EnteroTrue
                 End If
 
 
@@ -146,11 +146,11 @@ Public Class CLSConfiguraControl
         For Each nodopadre As TreeNode In arbolMenu.Nodes
             arbolRecursivo(nodopadre, opciones)
         Next
-        If Len(opciones) = CInt(cFND_ObtenerOpciones001Entero) Then ' no hay opciones seleccionadas
-            band = CInt(cFND_ObtenerOpciones002EnteroTrue)
+        If Len(opciones) = cFND_ObtenerOpciones001Entero Then ' no hay opciones seleccionadas
+            band = cFND_ObtenerOpciones002EnteroTrue
             opciones = ""
         Else
-            opciones = Mid(opciones, CInt(cFND_ObtenerOpciones003Entero), Len(opciones) - CInt(cFND_ObtenerOpciones004Entero))
+            opciones = Mid(opciones, cFND_ObtenerOpciones003Entero, Len(opciones) - cFND_ObtenerOpciones004Entero)
             '---TERMINA RECORRIDO
         End If
         obtenerOpciones = opciones
@@ -173,16 +173,16 @@ Public Class CLSConfiguraControl
         'OBTIENE EL MENU MADRE (menu) → para buscaraccesos en los siguientes subniveles
         Dim menustrip As New ToolStripMenuItem
         ' OBTIENE OPCIONES DE ACCESO AL USUARIO idUser
-        Dim DT As DataTable = ICLSDevuelveDts.DevuelveDTS(" idacceso ", " tblaccesostks ", " WHERE iduser=" & idUser, CByte(cCnf_001CommandTimeout)).Tables(nCnf_001Tabla)
+        Dim DT As DataTable = ICLSDevuelveDts.DevuelveDTS(" idacceso ", " tblaccesostks ", " WHERE iduser=" & idUser, cCnf_001CommandTimeout).Tables(nCnf_001Tabla)
         ' The bound is the upper index, so the array has Rows.Count + 1 slots. Slots the loop does
         ' not fill stay Nothing.
         Dim opcMenu(DT.Rows.Count) As String ' declara vector con tamaño del num de opciones
-        For i = cCnf_VectorInicio To (DT.Rows.Count - CInt(cCnf_VectorCantidadOpciones)) ' recorre opciones y guarda en VEctor de opciones(opcMenu)
+        For i = cCnf_VectorInicio To (DT.Rows.Count - cCnf_VectorCantidadOpciones) ' recorre opciones y guarda en VEctor de opciones(opcMenu)
             opcMenu(i) = DT.Rows(i).Item(cCnf_EncabeDT).ToString.Trim
         Next
 
         '' RECORRIDO DE ARREGLO
-        For i = 0 To (menu.Items.Count - CInt(cCnf_CantMenuezDeU))
+        For i = 0 To (menu.Items.Count - cCnf_CantMenuezDeU)
             ' A top-level item is enabled only when its Name is in the user's access list.
             If buscaOpcion(opcMenu, menu.Items(i).Name) > 0 Then
                 menu.Items(i).Enabled = cBoolTrue
@@ -190,7 +190,7 @@ Public Class CLSConfiguraControl
                 menu.Items(i).Enabled = cBoolFalse
             End If
             menustrip = CType(menu.Items(i), ToolStripMenuItem)
-            If menustrip.DropDownItems.Count > CInt(cCnf_vecesParaRecurrensia) Then
+            If menustrip.DropDownItems.Count > cCnf_vecesParaRecurrensia Then
                 recusivemenu(menustrip, opcMenu)
             End If
         Next
@@ -206,7 +206,7 @@ Public Class CLSConfiguraControl
 
 
             Dim nimitoolstripmenuitem As ToolStripMenuItem
-            For j = 0 To (toolStripSubmenu.DropDownItems.Count - CInt(cCnf_ConstanteHijo1))
+            For j = 0 To (toolStripSubmenu.DropDownItems.Count - cCnf_ConstanteHijo1)
 
                 If toolStripSubmenu.DropDownItems(j).Text <> "" Then
 
@@ -215,7 +215,7 @@ Public Class CLSConfiguraControl
                     If toolStripSubmenu.DropDownItems(j).Name = "M41003" And MenuAval = cBoolFalse Then
                         toolStripSubmenu.DropDownItems(j).Enabled = cBoolTrue
                     Else
-                        If buscaOpcion(opcMenu, toolStripSubmenu.DropDownItems(j).Name) > CInt(cFND_ArchivoTexto) Then
+                        If buscaOpcion(opcMenu, toolStripSubmenu.DropDownItems(j).Name) > cFND_ArchivoTexto Then
                             toolStripSubmenu.DropDownItems(j).Enabled = cBoolTrue
                         Else
                             toolStripSubmenu.DropDownItems(j).Enabled = cBoolFalse
@@ -223,7 +223,7 @@ Public Class CLSConfiguraControl
                     End If
 
                     nimitoolstripmenuitem = CType(toolStripSubmenu.DropDownItems(j), ToolStripMenuItem)
-                    If nimitoolstripmenuitem.DropDownItems.Count > CInt(cCnf_sinSegundoJReur) Then
+                    If nimitoolstripmenuitem.DropDownItems.Count > cCnf_sinSegundoJReur Then
                         recusivemenu(nimitoolstripmenuitem, opcMenu)
                     End If
                 End If
@@ -236,22 +236,22 @@ Public Class CLSConfiguraControl
     ''' Linear search over the whole array; opcionArray must not be Nothing.
     ''' </summary>
     Private Function buscaOpcion(ByRef opcionArray() As String, ByRef valor As String) As Byte
-        For i = 0 To opcionArray.Length - CInt(cCnf_BuscaOpcionesi)
+        For i = 0 To opcionArray.Length - cCnf_BuscaOpcionesi
             If valor = opcionArray(i) Then
-                Return CInt(cCnf_BColor001Exito)
+                Return cCnf_BColor001Exito
             End If
         Next
         ' de lo contrario
-        Return CInt(cCnf_BColor002FSinAcceso)
+        Return cCnf_BColor002FSinAcceso
     End Function
     Private Function buscaCheck(ByRef opcionArray() As String, ByRef valor As String) As Byte
-        For i = 0 To opcionArray.Length - CInt(cCnf_BuscaOpcionesi)
+        For i = 0 To opcionArray.Length - cCnf_BuscaOpcionesi
             If valor = opcionArray(i) Then
-                Return CInt(cCnf_BColor003Hijos2)
+                Return cCnf_BColor003Hijos2
             End If
         Next
         ' de lo contrario
-        Return CInt(cCnf_BColor004set)
+        Return cCnf_BColor004set
 
     End Function
 #End Region

@@ -111,9 +111,9 @@ Public Class CLSdevuelveDts
         Dim Resul As System.Data.DataTable
         Resul = DevuelveDTS(campos, tabla, condicion, 1).Tables(0)
         If Resul.Rows.Count > 0 Then
-            DevuelveBand = CByte(VERDADERO)
+            DevuelveBand = VERDADERO
         Else
-            DevuelveBand = CByte(FALSO)
+            DevuelveBand = FALSO
         End If
     End Function
 

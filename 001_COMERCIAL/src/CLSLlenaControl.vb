@@ -77,8 +77,7 @@ Dim IDate As Date
     Public Sub LimpiaGrid(ByVal grdNombre As DataGridView, ByVal dttEnlazadoGrid As DataTable)
         Dim intResultado As Short = dttEnlazadoGrid.Rows.Count
         If intResultado < 1 = False Then
-            Dim dtt As DataTable = dttEnlazadoGrid.Clone()
-            grdNombre.DataSource = dtt
+            grdNombre.DataSource = dttEnlazadoGrid.Clone()
         End If
     End Sub
     Public Sub llenarGrid(ByVal GridClase As DataGridView, ByVal bs As BindingSource)
@@ -136,8 +135,7 @@ Dim IDate As Date
     Public Sub LimpiaCombo(ByVal cboNombre As ComboBox, ByVal dttEnlazadoCombo As DataTable)
         Dim intResultado As Short = dttEnlazadoCombo.Rows.Count
         If intResultado < 2 = False Then
-            Dim dtt As DataTable = dttEnlazadoCombo.Clone()
-            cboNombre.DataSource = dtt
+            cboNombre.DataSource = dttEnlazadoCombo.Clone()
         End If
     End Sub
     ''' <summary>
@@ -308,8 +306,7 @@ Dim IDate As Date
     Public Function IdentUnico() As String
         Dim Fecha As Date = FechaServer()
         Dim Cadena As String = DateAndTime.Day(Fecha) & Month(Fecha) & Year(Fecha) & Hour(Fecha) & Minute(Fecha) & Second(Fecha) & Fecha.Millisecond
-        Dim resp As String = Hex(Cadena)
-        Return resp
+        Return Hex(Cadena)
     End Function
     Function GetNetRemoteTOD(strServerName As String) As DateTime
         Try

@@ -14,8 +14,7 @@ Public Class ClsIdentificadorEmpresa
     Public Sub VerificaIdentificador()
         ident = ICLSDevuelveDts.DevuelveValor(" clave ", " tblconceptostk ", " WHERE ident = 3 AND ctipodoc = 1000 ", "S")
         If ident.Trim() = "" Or ident.Trim() = "NULL" Then
-            Dim Tabp As TabPage = FrmGen08.TabControl1.TabPages(1)
-            FrmGen08.TabControl1.SelectedTab = Tabp
+            FrmGen08.TabControl1.SelectedTab = FrmGen08.TabControl1.TabPages(1)
             FrmGen08.ShowDialog()
         End If
     End Sub

@@ -604,8 +604,7 @@ Partial Public Class ClsFuncionesSDK
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                 If iclsDevuelveDts.DevuelveValor("seccion", "planea_produccion INNER JOIN mgw10005 ON planea_produccion.idprodu01 = mgw10005.cidprodu01 ", "WHERE IIF(seriedoc='',LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc)),LTRIM(RTRIM(str(orden)+folio+'->'+planea_produccion.tipodoc+'_'+seriedoc)))= '" & TextoSql(prodProp) & "' and ccodigop01 ='" & TextoSql(codProd) & "'", "I") > 2 Then
                                     Dim fechaHoy As DateTime = Now
-                                    Dim ultimoCosto As Double = iclsDevuelveDts.DevuelveValor("cultimoc01", "mgw10017 INNER JOIN mgw10005 ON mgw10017.cidprodu01 = mgw10005.cidprodu01 ", " WHERE ccodigop01 = '" & TextoSql(codProd) & "'  AND cidalmacen=0 AND cfechaco01<=" & fechaHoy.ToString("{^yyyy/MM/dd}") & " order BY cfechaco01 desc ", "S")
-                                    costoDev = ultimoCosto
+                                    costoDev = iclsDevuelveDts.DevuelveValor("cultimoc01", "mgw10017 INNER JOIN mgw10005 ON mgw10017.cidprodu01 = mgw10005.cidprodu01 ", " WHERE ccodigop01 = '" & TextoSql(codProd) & "'  AND cidalmacen=0 AND cfechaco01<=" & fechaHoy.ToString("{^yyyy/MM/dd}") & " order BY cfechaco01 desc ", "S")
                                 Else
                                     costoDev = iclsDevuelveDts.DevuelveValor("ccostoca01", "mgw10010", "WHERE cidmovim01=" & IdMovimiento, "S")
                                 End If

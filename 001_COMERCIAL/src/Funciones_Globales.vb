@@ -41,7 +41,7 @@ Module Funciones_Globales
         Dim lError As New VB6.FixedLengthString(512)
         ' The SDK writes the text for aError into this 512-character buffer and gets 512 as its
         ' size. Whatever part it does not fill is shown in the message box as it is.
-        lError.Value = StrDup(511, Chr(0))
+        lError.Value = StrDup(511, ControlChars.NullChar)
         SDK_ADMW.fError(aError, lError.Value, 512)
         MsgBox(lError.Value, MsgBoxStyle.Critical, Nothing)
     End Sub
@@ -59,7 +59,7 @@ Module Funciones_Globales
         lBlanco = Space(aTamanio)
         aCadena = Left(Trim(aCadena), aTamanio - 1)
         lDif = aTamanio - Len(Trim(aCadena)) - 1
-        aCadena = Trim(aCadena) & Left(lBlanco, lDif) & Chr(0)
+        aCadena = Trim(aCadena) & Left(lBlanco, lDif) & ControlChars.NullChar
         f_RellenaConBlancos = aCadena
     End Function
 
@@ -70,7 +70,7 @@ Module Funciones_Globales
     Public Function f_QuitaCaracterNulo(ByRef aCadena As String) As String
         Dim lStrCaracter As String
 
-        lStrCaracter = Replace(aCadena, Chr(0), Chr(32))
+        lStrCaracter = Replace(aCadena, ControlChars.NullChar, Chr(32))
         f_QuitaCaracterNulo = Trim(lStrCaracter)
     End Function
 

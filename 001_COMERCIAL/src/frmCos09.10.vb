@@ -1,6 +1,6 @@
 Partial Public Class frmCos09
 
-    ''' <summary>Tipo de mensaje informativo de Mensaje (own.md: 0).</summary>
+    ''' <summary>Tipo de mensaje informativo de Mensaje.</summary>
     Private Const cTitMensInfo As Short = 0
 
     ''' <summary>Preparación previa a InitializeComponent: el formulario no necesita nada más que la capa de protección.</summary>

@@ -1,6 +1,6 @@
 Partial Public Class FrmCos10
 
-    ''' <summary>Tipo de mensaje de error de Mensaje (own.md: 2).</summary>
+    ''' <summary>Tipo de mensaje de error de Mensaje.</summary>
     Private Const MENSAJE_ERROR As Short = 2
     ''' <summary>Estatus de DevuelveDTS en la rama FoxPro (BASEMPA) y en la SQL (BASEMSQL).</summary>
     Private Const BASEMPA As Byte = 0

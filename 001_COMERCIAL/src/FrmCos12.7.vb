@@ -2,7 +2,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class FrmCos12
 
-    ' Columnas que el código nombra de otro modo (own.md, por encabezado).
+    ' Columnas que el código nombra de otro modo (por encabezado).
     Private ReadOnly Property IDPRODSERVICIO As DataGridViewColumn
         Get
             Return DataGridViewTextBoxColumn12

@@ -85,13 +85,13 @@ Partial Public Class FrmCos12
                         ' otherwise. The other system lists only node 2 values. Column 4 keeps the
                         ' node and column 5 keeps the value id.
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            If nplhnodo = CInt(2) Then
+                            If nplhnodo = 2 Then
                                 dgvValorClasif.Rows.Add(aCamposSVal(i).Substring(0, aCamposSVal(i).IndexOf("-")), iCLSdevuelveDts.DevuelveValor("ccodigov01", "mgw10020", "WHERE cidvalor01=" & NValor, "S").Trim, iCLSdevuelveDts.DevuelveValor("cvalorcl01", "mgw10020", "WHERE cidvalor01=" & NValor, "S").Trim, My.Resources.tick, nplhnodo, NValor)
                             Else
                                 dgvValorClasif.Rows.Add(aCamposSVal(i).Substring(0, aCamposSVal(i).IndexOf("-")), iCLSdevuelveDts.DevuelveValor("ccodigov01", "mgw10020", "WHERE cidvalor01=" & NValor, "S").Trim, iCLSdevuelveDts.DevuelveValor("cvalorcl01", "mgw10020", "WHERE cidvalor01=" & NValor, "S").Trim, My.Resources.cross, nplhnodo, NValor)
                             End If
                         Else
-                            If nplhnodo = CInt(2) Then
+                            If nplhnodo = 2 Then
                                 dgvValorClasif.Rows.Add(aCamposSVal(i).Substring(0, aCamposSVal(i).IndexOf("-")), iCLSdevuelveDts.DevuelveValor("CCODIGOVALORCLASIFICACION", "admClasificacionesValores", "where CIDVALORCLASIFICACION=" & NValor, "S").Trim, iCLSdevuelveDts.DevuelveValor("CVALORCLASIFICACION", "admClasificacionesValores", "where CIDVALORCLASIFICACION=" & NValor, "S").Trim, My.Resources.tick, nplhnodo, NValor)
                             End If
                         End If

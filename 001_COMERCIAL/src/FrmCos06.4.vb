@@ -161,7 +161,7 @@ Partial Public Class FrmCos06
     End Sub
 
     Private Sub LlenaGrupos(ByVal tipoGasto As Byte, ByVal lstGrp As List(Of GroupBox), ByVal lstLbl As List(Of Label), ByVal lstDgv As List(Of DataGridView), ByVal cadena As String)
-        Dim dtConceptos As DataTable = ICLSdevuelveDts.DevuelveDTS("DISTINCT Codconcep,Nomconcep", "tblConcepGastosPrinovio", "WHERE estado=0 AND tipogasto=" & tipoGasto, CByte(0)).Tables(0)
+        Dim dtConceptos As DataTable = ICLSdevuelveDts.DevuelveDTS("DISTINCT Codconcep,Nomconcep", "tblConcepGastosPrinovio", "WHERE estado=0 AND tipogasto=" & tipoGasto, 0).Tables(0)
         For pos As Integer = 0 To lstGrp.Count - 1
             lstGrp(pos).Visible = pos < dtConceptos.Rows.Count
             If pos >= dtConceptos.Rows.Count Then Continue For

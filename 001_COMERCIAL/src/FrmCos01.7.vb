@@ -4,7 +4,7 @@ Partial Public Class FrmCos01
     Inherits System.Windows.Forms.Form
 
     Public Function trataCad() As String
-        Dim caden As String = Nothing, cadenFinal As String
+        Dim caden As String = Nothing
 
         ' Builds an OR chain of process-key comparisons from the selected processes, doubling
         ' single quotes so each key stays inside its SQL string literal.
@@ -22,8 +22,7 @@ Partial Public Class FrmCos01
 
         ' Without processes no key matches; otherwise the trailing " OR " goes.
         If caden = "" Then Return "1=0"
-        cadenFinal = Mid(caden, 1, caden.Length - 4)
-        Return cadenFinal
+        Return Mid(caden, 1, caden.Length - 4)
 
     End Function
     Private Sub pintaCell(ByRef ren1 As Integer, ByRef col1 As Integer, ByRef Hoja As Excel.Worksheet, Optional ByRef azul As Integer = 255, Optional ByRef rojo As Integer = 255, Optional ByRef verde As Integer = 255)

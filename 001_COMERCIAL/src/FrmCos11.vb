@@ -111,7 +111,7 @@ Public Class FrmCos11
         Dim resp As Integer
         Try
             ' MsgBox returns 6 for Yes; any other answer leaves everything unchanged.
-            If MsgBox("¿Deseas eliminar el folio seleccionado?. Si eliges <<SI>> se conservarán los costos de las órdenes de producción involucradas en la colección", vbYesNo) = 6 Then
+            If MsgBox("¿Deseas eliminar el folio seleccionado?. Si eliges <<SI>> se conservarán los costos de las órdenes de producción involucradas en la colección", vbYesNo) = MsgBoxResult.Yes Then
                 Dim sFolio As String = Val(txtFolio.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Dim sFoliosExistentes As String = ""
                 For rtem As Integer = 0 To dgvProrrateo.RowCount - 1
@@ -128,7 +128,7 @@ Public Class FrmCos11
                         ' other than 1 blocks the deletion. With no match, Rows(0) throws and the
                         ' catch reports it before anything is changed.
                         If itbdocumento_pr.Rows(0).Item(2) <> 1 Then
-                            sFoliosExistentes &= itbdocumento_pr.Rows(0).Item(1) & Chr(13)
+                            sFoliosExistentes &= itbdocumento_pr.Rows(0).Item(1) & ControlChars.Cr
                         End If
                     End If
                 Next rtem

@@ -134,7 +134,7 @@ Public Class FrmCos14
                 End If
             ElseIf e.KeyCode = Keys.Delete Then
                 ' 6 is the Yes answer; No or Cancel leaves the grid untouched.
-                If MsgBox("¿Deseas eliminar el registro seleccionado?", MsgBoxStyle.YesNoCancel) = 6 Then
+                If MsgBox("¿Deseas eliminar el registro seleccionado?", MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
                     If DgvGastos.RowCount > 0 Then
                         ' Column 5 holds idasigna, and "0" marks a row with no database record, so
                         ' for those only the grid row is removed. Invariant culture keeps the id a
@@ -482,7 +482,7 @@ Public Class FrmCos14
     Private Sub tstGrafico_Click(sender As Object, e As EventArgs) Handles tstGrafico.Click
         Try
             If txtCodigoP.Text <> "" Then
-                If MsgBox("Deseas eliminar la asignación del gasto con sus centros de costos", vbYesNo) = 6 Then
+                If MsgBox("Deseas eliminar la asignación del gasto con sus centros de costos", vbYesNo) = MsgBoxResult.Yes Then
                     ' Removes every centre assignment of the current expense, not just the
                     ' selected row.
                     iClsManttoTablas.operacion("DELETE FROM tblAsignaGto where idgasto=" & iIdGasto)

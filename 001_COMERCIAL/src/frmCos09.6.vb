@@ -40,11 +40,11 @@ Partial Public Class frmCos09
         ' The outer check matters because unchecking rdbReal below raises this handler again; with
         ' Checked False it skips the prompt instead of asking twice.
         If rdbReal.Checked = True Then
-            ' 7 is MsgBoxResult.No, so only an explicit No reverts the choice; Yes keeps the
+            ' Only an explicit No reverts the choice; Yes keeps the
             ' current raw-material costs.
-            If MsgBox("Si eliges esta opción el proceso de cierre de producción afectará los costos de tus movimientos..." & Chr(13) _
-                       & "Dicha acción tomará el costo actual de tu materias primas y no el costo reflejado en tus movimientos" & Chr(13) _
-                       & "Deseas realizar de todos modos la operación", MsgBoxStyle.YesNo, "LORLEREL i Producción") = 7 Then
+            If MsgBox("Si eliges esta opción el proceso de cierre de producción afectará los costos de tus movimientos..." & ControlChars.Cr _
+                       & "Dicha acción tomará el costo actual de tu materias primas y no el costo reflejado en tus movimientos" & ControlChars.Cr _
+                       & "Deseas realizar de todos modos la operación", MsgBoxStyle.YesNo, "LORLEREL i Producción") = MsgBoxResult.No Then
                 ' Declining falls back to the costs recorded on the movements.
                 rdbReal.Checked = False
                 rdbMov.Checked = True

@@ -473,17 +473,17 @@ Partial Public Class frmCos09
                                     End If
                                 Else
                                     campos = 2
-                                    cNCerradas = cNCerradas & consecuentejem & "-->" & dtBus(h).Item(5) & Chr(13)
+                                    cNCerradas = cNCerradas & consecuentejem & "-->" & dtBus(h).Item(5) & ControlChars.Cr
                                 End If
                             Next
                         Else
                             campos = 3
-                            cFAltas = cFAltas & consecuentejem & "-->" & dtBus(h).Item(5) & Chr(13)
+                            cFAltas = cFAltas & consecuentejem & "-->" & dtBus(h).Item(5) & ControlChars.Cr
                         End If
                         pymerr = 0
                     Else
                         campos = 1
-                        cSinEntregas = cSinEntregas & dtBus(h).Item(1).ToString.Trim & dtBus(h).Item(2).ToString.Trim & "->" & dtBus(h).Item(3).ToString.Trim & "-->" & dtBus(h).Item(5) & Chr(13)
+                        cSinEntregas = cSinEntregas & dtBus(h).Item(1).ToString.Trim & dtBus(h).Item(2).ToString.Trim & "->" & dtBus(h).Item(3).ToString.Trim & "-->" & dtBus(h).Item(5) & ControlChars.Cr
                     End If
                 Next
                 If campos = 0 And cFAltas = "" Then
@@ -498,11 +498,11 @@ Partial Public Class frmCos09
                 End If
             Next
             If Not cFAltas = "" Then
-                MsgBox("Las siguientes OPs o Ps no se cerraron debido a que no tienen movimientos de almacén o el importe de los insumos es igual a cero:" & Chr(13) & cFAltas)
+                MsgBox("Las siguientes OPs o Ps no se cerraron debido a que no tienen movimientos de almacén o el importe de los insumos es igual a cero:" & ControlChars.Cr & cFAltas)
             ElseIf Not cNCerradas = "" Then
-                MsgBox("Las siguientes Órdenes de producción no se cerraron ya que los movimientos de entrega han sido contabilizados:" & Chr(13) & cNCerradas)
+                MsgBox("Las siguientes Órdenes de producción no se cerraron ya que los movimientos de entrega han sido contabilizados:" & ControlChars.Cr & cNCerradas)
             ElseIf Not cSinEntregas = "" Then
-                MsgBox("Las siguientes OPs o Ps no cuenta con entregas:" & Chr(13) & cSinEntregas)
+                MsgBox("Las siguientes OPs o Ps no cuenta con entregas:" & ControlChars.Cr & cSinEntregas)
             Else
                 MsgBox("El proceso terminó de forma satisfactoria.", MsgBoxStyle.Information, "LORLEREL i Producción")
             End If

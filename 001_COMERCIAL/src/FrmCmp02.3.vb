@@ -63,8 +63,8 @@ Partial Public Class FrmCmp02
             ' is preselected.
             cmbAlmacen.Text = dttAlmacen(0)("cnombrea01").ToString.Trim
         Catch ex As Exception
-            ' 16 shows the critical icon; any controls not filled before the error stay empty.
-            MsgBox(ex.Message, 16, Nothing)
+            ' Any controls not filled before the error stay empty.
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Nothing)
         End Try
 
     End Sub

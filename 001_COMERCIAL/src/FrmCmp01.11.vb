@@ -9,7 +9,7 @@ Partial Public Class FrmCmp01
     Private Sub DgvCompras_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgvCompras.KeyUp
         Try
             'Si la tecla presionada es una de las selecciones
-            If e.KeyValue = 39 Or e.KeyValue = 37 Or e.KeyValue = 38 Or e.KeyValue = 40 Then
+            If e.KeyValue = Keys.Right Or e.KeyValue = Keys.Left Or e.KeyValue = Keys.Up Or e.KeyValue = Keys.Down Then
                 'una accion para cuando se seleccionen con las teclas, si es la columna precio
                 If columna = Cprecio.Index Then
                     ' While the price cell is being edited it is left-aligned, and rows that are
@@ -27,7 +27,7 @@ Partial Public Class FrmCmp01
                 columna = DgvCompras.CurrentCell.ColumnIndex
                 ubicarCelda(DgvCompras.CurrentCell.ColumnIndex, DgvCompras.CurrentRow.Index)
 
-                If e.KeyValue = 40 And columna = Cprecio.Index Then
+                If e.KeyValue = Keys.Down And columna = Cprecio.Index Then
                     If DgvCompras.CurrentRow.Index > 0 Then
                         DgvCompras(Cprecio.Index, DgvCompras.CurrentRow.Index).Style.Alignment = DataGridViewContentAlignment.MiddleRight
                         DgvCompras(Cprecio.Index, DgvCompras.CurrentRow.Index + 1).Style.Alignment = DataGridViewContentAlignment.MiddleLeft

@@ -82,7 +82,7 @@ Partial Public Class FrmCmp01
         End If
     End Sub
     Private Sub TxtCodigo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCodigo.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ' Enter is turned into Tab so focus leaves the box and the LostFocus check runs.
             SendKeys.Send("{TAB}")
         End If

@@ -95,7 +95,7 @@ Partial Public Class FrmCmp01
     End Sub
 
     Private Sub txtFolio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFolio.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ' Enter acts like Tab, so leaving the folio box triggers the order load in LostFocus.
             SendKeys.Send("{TAB}")
         End If

@@ -98,7 +98,7 @@ Partial Public Class FrmCos10
         'Para saber en que columna se esta haciendo la validación
 
         If dgvServicios.CurrentCell.ColumnIndex = 4 Then
-            If Char.IsDigit(validar) Or validar = Chr(8) Or validar = "." Then
+            If Char.IsDigit(validar) Or validar = ControlChars.Back Or validar = "." Then
                 e.Handled = False
             Else
                 e.Handled = True

@@ -31,7 +31,7 @@ Partial Public Class FrmCos10
                     If tabla(j).Item(3) > 1 Then
                         If buscaFolio(listaborrar, CInt(tabla(j).Item(2))) = True Then
                             listaborrar.Add(CInt(tabla(j).Item(2)))
-                            scadena = scadena & tabla(j).Item(2) & Chr(13) ' Linea agregada para visualizar los folios que no se podran procesar debido a que ya estan contabilizados
+                            scadena = scadena & tabla(j).Item(2) & ControlChars.Cr ' Linea agregada para visualizar los folios que no se podran procesar debido a que ya estan contabilizados
                         End If
                     End If
                 Next
@@ -39,7 +39,7 @@ Partial Public Class FrmCos10
 
             'Funcion para verificar si el folio ya se contabilizo, si es asi desplegar un msgbox que muestre los Folios y evitar que los movimientos se afecten
             If scadena <> "" Then
-                MsgBox("Los siguientes Folios ya fueron contabilizados, el proceso fue cancelado" & Chr(13) & scadena)
+                MsgBox("Los siguientes Folios ya fueron contabilizados, el proceso fue cancelado" & ControlChars.Cr & scadena)
                 scadena = ""
                 Exit Sub
             End If
@@ -94,9 +94,9 @@ Partial Public Class FrmCos10
                         If iResp <> 0 Then
                             MensajeError(iResp)
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                scadena = scadena & "Folio: " & iCLSdevuelveDts.DevuelveValor("cfolio", "mgw10008", "WHERE ciddocum01=" & rs(j)(1), "S") & " --> " & iCLSdevuelveDts.DevuelveValor("cnombrep01", "MGW10010 M10 inner join MGW10005 M05 on M10.cidprodu01=M05.cidprodu01", "WHERE cidmovim01=" & iIDR, "S") & Chr(13)
+                                scadena = scadena & "Folio: " & iCLSdevuelveDts.DevuelveValor("cfolio", "mgw10008", "WHERE ciddocum01=" & rs(j)(1), "S") & " --> " & iCLSdevuelveDts.DevuelveValor("cnombrep01", "MGW10010 M10 inner join MGW10005 M05 on M10.cidprodu01=M05.cidprodu01", "WHERE cidmovim01=" & iIDR, "S") & ControlChars.Cr
                             Else
-                                scadena = scadena & "Folio: " & iCLSdevuelveDts.DevuelveValor("cfolio", "admDocumentos", "WHERE CIDDOCUMENTO=" & rs(j)(1), "S") & " --> " & iCLSdevuelveDts.DevuelveValor("cnombreproducto", "admmovimientos M10 inner join admproductos M05 on M10.cidproducto=M05.cidproducto", "WHERE cidmovimiento=" & iIDR, "S") & Chr(13)
+                                scadena = scadena & "Folio: " & iCLSdevuelveDts.DevuelveValor("cfolio", "admDocumentos", "WHERE CIDDOCUMENTO=" & rs(j)(1), "S") & " --> " & iCLSdevuelveDts.DevuelveValor("cnombreproducto", "admmovimientos M10 inner join admproductos M05 on M10.cidproducto=M05.cidproducto", "WHERE cidmovimiento=" & iIDR, "S") & ControlChars.Cr
                             End If
                         End If
 
@@ -214,7 +214,7 @@ Partial Public Class FrmCos10
                 If scadena = "" Then
                     MsgBox("El proceso termino de forma exitosa")
                 Else
-                    MsgBox("El proceso concluyó pero las siguientes folio causaron un error al momento de ser procesados" & Chr(13) & scadena)
+                    MsgBox("El proceso concluyó pero las siguientes folio causaron un error al momento de ser procesados" & ControlChars.Cr & scadena)
                 End If
                 pnlProceso.Visible = False
             Else

@@ -10,11 +10,11 @@ Partial Public Class frmCos09
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles btnAbrir. It lists closed top-level orders (seccion=1,
+    ''' It lists closed top-level orders (seccion=1,
     ''' padre='0', bcierrecos set) and disables the menu and every action button so only the panel
     ''' can be used.
     ''' </summary>
-    Private Sub btnActivar_Click(sender As Object, e As EventArgs) Handles btnAbrir.Click
+    Private Sub btnAbrir_Click(sender As Object, e As EventArgs) Handles btnAbrir.Click
         Try
             pnlAbrir.Visible = True
             pnlMenu.Enabled = False

@@ -4,7 +4,7 @@ Partial Public Class frmCos09
     Inherits System.Windows.Forms.Form
 
 #Region "Click"
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActivar.Click
+    Private Sub btnActivar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActivar.Click
                     Try
             ' Clearing the text and both lists first means pressing Activar again reloads the
             ' orders instead of appending duplicates.

@@ -87,7 +87,7 @@ Partial Public Class frmCos09
 #End Region
 
 #Region "Nuevo"
-    Private Sub tsbNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbCerrar.Click
+    Private Sub tsbCerrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbCerrar.Click
         cerrar()
     End Sub
 

@@ -183,10 +183,10 @@ Partial Public Class FrmCos12
     End Sub
 
     ''' <summary>
-    ''' This handles tsbGenerar.Click despite its name. The menu is disabled while the services load
+    ''' The menu is disabled while the services load
     ''' and enabled again afterwards.
     ''' </summary>
-    Private Sub tsbCerrar_Click(sender As System.Object, e As System.EventArgs) Handles tsbGenerar.Click
+    Private Sub tsbGenerar_Click(sender As System.Object, e As System.EventArgs) Handles tsbGenerar.Click
         imposiblecerrar()
         pnlDistri.Location = grb01.Location
         pnlDistri.Visible = True

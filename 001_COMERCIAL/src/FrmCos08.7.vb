@@ -113,7 +113,7 @@ Partial Public Class FrmCos08
    ''' <summary>
    ''' Runs on tsbConsultar clicks. It switches to the query panel and empties the previous results.
    ''' </summary>
-   Private Sub tsbEliminar_Click(sender As Object, e As EventArgs) Handles tsbConsultar.Click
+   Private Sub tsbConsultar_Click(sender As Object, e As EventArgs) Handles tsbConsultar.Click
       pnlProrra.Visible = Verdadero
       tsbNuevo.Enabled = Verdadero
       tsbGuardar.Enabled = Falso

@@ -7,7 +7,7 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Partial Public Class FrmCos01
     Inherits System.Windows.Forms.Form
 
-    Private Sub tsbEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEstandar.Click
+    Private Sub tsbEstandar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEstandar.Click
         FrmCos02.ShowDialog()
     End Sub
 

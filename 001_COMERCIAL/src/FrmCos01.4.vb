@@ -11,7 +11,7 @@ Partial Public Class FrmCos01
         FrmCos02.ShowDialog()
     End Sub
 
-    Private Sub tsbCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbOtroGasto.Click
+    Private Sub tsbOtroGasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbOtroGasto.Click
         FrmCos13.ShowDialog()
     End Sub
 

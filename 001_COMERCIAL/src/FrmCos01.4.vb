@@ -15,7 +15,7 @@ Partial Public Class FrmCos01
         FrmCos13.ShowDialog()
     End Sub
 
-    Private Sub tsbGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbProrrateo.Click
+    Private Sub tsbProrrateo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbProrrateo.Click
         FrmCos14.ShowDialog()
     End Sub
 

@@ -19,7 +19,7 @@ Partial Public Class FrmCos01
         FrmCos14.ShowDialog()
     End Sub
 
-    Private Sub TsbSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbGastos.Click
+    Private Sub TsbGastos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbGastos.Click
         FrmCos06.ShowDialog()
     End Sub
     Private Sub cmdF3P_Click(sender As Object, e As EventArgs) Handles cmdF3P.Click

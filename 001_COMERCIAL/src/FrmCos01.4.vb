@@ -295,7 +295,7 @@ Partial Public Class FrmCos01
         rdbEstructura.Checked = False
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSalir.Click
+    Private Sub tsbSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSalir.Click
         ' The form is closed first and then disposed, so calling ShowDialog on this instance later
         ' would fail.
         Me.Close()

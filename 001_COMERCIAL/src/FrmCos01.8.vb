@@ -117,7 +117,7 @@ Partial Public Class FrmCos01
         End If
     End Sub
 
-    Private Sub TsbNuevo_Click(sender As Object, e As EventArgs) Handles TsbCalcular.Click
+    Private Sub TsbCalcular_Click(sender As Object, e As EventArgs) Handles TsbCalcular.Click
         nuevo()
         calcular()
     End Sub

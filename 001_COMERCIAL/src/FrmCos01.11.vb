@@ -83,7 +83,7 @@ Partial Public Class FrmCos01
     ''' Returning to the first tab clears the product fields and enables all four buttons. Other
     ''' tabs disable three of them and leave tsbExporta as it was.
     ''' </summary>
-    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabCostos.SelectedIndexChanged
+    Private Sub TabCostos_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabCostos.SelectedIndexChanged
         Try
             If TabCostos.SelectedIndex = 0 Then
                 txtCodigoP.Text = ""

@@ -1,7 +1,7 @@
 Partial Public Class FrmCmp02
     Inherits System.Windows.Forms.Form
 
-    Private Sub tstImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tstCompras.Click
+    Private Sub tstCompras_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tstCompras.Click
         Try
 
             Dim sMensajes As String = Nothing

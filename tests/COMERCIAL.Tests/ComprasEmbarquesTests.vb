@@ -586,7 +586,7 @@ Public Class ComprasEmbarquesTests
                 OdbConnection.lDatosComp.Clear()
                 r.Cells("Cselec").Value = True
                 r.Cells("cSugerido").Value = "5.00"   ' la cantidad se puede corregir antes
-                Llama(frm, "tstImprimir_Click", frm, EventArgs.Empty)
+                Llama(frm, "tstCompras_Click", frm, EventArgs.Empty)
                 Assert.Empty(avisos)
                 Dim partida As ClsCompMRP = OdbConnection.lDatosComp.Single()
                 Assert.Equal({"P001", "MP001"}, {partida.sCodPro_CompMRP, partida.sCodigo_CompMRP})

@@ -119,7 +119,7 @@ Partial Public Class FrmCmp01
                 ' DevuelveValor gives the text "NULL" when no warehouse matches. The cell is then
                 ' cleared so an unknown code does not stay on the line.
                 If calm = "NULL" Then
-                    ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "El código de almacén no existe!!!", 2)
+                    ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "El código de almacén no existe!!!", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                     DgvCompras.Item(Calmacen.Index, DgvCompras.CurrentRow.Index).Value = ""
                 End If
             ElseIf columna = CIva.Index Then

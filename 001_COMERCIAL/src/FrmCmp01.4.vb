@@ -72,7 +72,7 @@ Partial Public Class FrmCmp01
     End Sub
 
     Private Sub TxtCodigo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCodigo.GotFocus
-        ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 1)
+        ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
     End Sub
 
     Private Sub TxtCodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCodigo.KeyDown

@@ -188,9 +188,9 @@ Partial Public Class FrmCmp02
                     Case 0
                         ICLSLlenaControl.Mensaje(lblMensajes, picMensajes)
                     Case 1
-                        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Error al tratar de exportar a MS Excel", 2)
+                        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Error al tratar de exportar a MS Excel", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                     Case 2
-                        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Esta computadora no tiene instalado MS Excel", 2)
+                        ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "Esta computadora no tiene instalado MS Excel", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                 End Select
             Else
                 ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "No hay datos para mostrar", 3)

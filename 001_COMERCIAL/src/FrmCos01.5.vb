@@ -47,7 +47,7 @@ Partial Public Class FrmCos01
                 ' The mold of the product's optimal structure, as the F3 search takes it.
                 iIdMolde = CInt(ClsFuncionesTK.ConsultaParametros("SELECT COALESCE(MAX(id_molde), 0) FROM estruc_producto WHERE idprodu01 = @p0 AND N_optimo = 1 AND padre = '0'", idProd).Rows(0)(0))
             Else
-                ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Código de producto no existe", 2)
+                ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Código de producto no existe", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                 picMensajes.Focus()
             End If
 

@@ -100,7 +100,7 @@ Partial Public Class FrmCos08
             Else
                 ' With no qualifying orders, the panels enabled above are disabled again and the
                 ' message is left focused.
-                iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "No existen Órdenes de producción con movimientos de entradas", 1)
+                iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "No existen Órdenes de producción con movimientos de entradas", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
                 PnlRango.Visible = False
                 pnlMenu.Enabled = False
                 grbDocto.Enabled = False

@@ -25,7 +25,7 @@ Partial Public Class FrmCos08
 
             ''validar texto vacío
             If txtImporte.Text = "" Then
-                iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "Debes de introducir el importe a Prorratear!!!", 1)
+                iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "Debes de introducir el importe a Prorratear!!!", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
                 LblInfo.Focus()
                 Me.PnlRango.Visible = True : Me.pnlMenu.Enabled = True : Me.grbDocto.Enabled = True : Me.grbProrra.Enabled = True
                 Exit Sub

@@ -5,7 +5,7 @@ Partial Public Class FrmCos10
         Try
             Call iclsConfiguraControl.InicializaForm(Me, "Distribución de gastos por factor")
             Me.BackColor = SystemColors.Control
-            Call iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "", 1)
+            Call iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "", CLSLlenaControl.TipoMensaje.MENSAJE_ADEVERTENCIA)
             Call llenarServicio()
             ' Proposes the next distribution folio, for example max(folio) 57 gives 58. A
             ' non-numeric result makes CInt throw, and the message is shown by the Catch below.

@@ -9,7 +9,7 @@ Public Class FrmCos11
         Try
             iclsConfiguraControl.InicializaForm(Me, "Factor distribución de Gastos")
             Me.BackColor = System.Drawing.SystemColors.Control
-            iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "", 2)
+            iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

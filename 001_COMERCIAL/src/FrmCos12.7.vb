@@ -109,7 +109,7 @@ Partial Public Class FrmCos12
         If e.Error Is Nothing Then
             iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "El cálculo del costo del mes terminó", 0)
         Else
-            iCLSLlenaControl.Mensaje(LblInfo, PicMsg, e.Error.Message, 2)
+            iCLSLlenaControl.Mensaje(LblInfo, PicMsg, e.Error.Message, CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
         End If
         tsMenu.Enabled = True
         prbProceso.Value = 0

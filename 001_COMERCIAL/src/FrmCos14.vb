@@ -129,7 +129,7 @@ Public Class FrmCos14
                         End If
                     End If
                 Else
-                    ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Faltan datos por introducir", 2)
+                    ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Faltan datos por introducir", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                     Exit Sub
                 End If
             ElseIf e.KeyCode = Keys.Delete Then
@@ -153,7 +153,7 @@ Public Class FrmCos14
                         Next
 
                     Else
-                        ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No hay registros por eliminar", 2)
+                        ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No hay registros por eliminar", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                     End If
 
                 End If
@@ -180,7 +180,7 @@ Public Class FrmCos14
     Private Sub agregarRenglon()
         ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 3)
         If DgvGastos.Item(1, DgvGastos.CurrentRow.Index).Value = "" Then
-            ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No ha introducido el código de producto", 2)
+            ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "No ha introducido el código de producto", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
             Exit Sub
         End If
         ' Refuses a new row once the grid holds 100 rows.

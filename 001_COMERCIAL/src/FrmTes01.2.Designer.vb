@@ -1,4 +1,0 @@
-Partial Class FrmTes01
-    Inherits System.Windows.Forms.Form
-
-End Class

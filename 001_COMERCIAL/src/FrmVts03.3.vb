@@ -1,4 +1,0 @@
-Partial Public Class FrmVts03
-    Inherits System.Windows.Forms.Form
-
-End Class

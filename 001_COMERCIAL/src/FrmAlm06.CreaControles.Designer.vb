@@ -1,4 +1,4 @@
-' Crea, acomoda y agrega los controles declarados en FrmAlm06.designer / .2.Designer / .3.Designer,
+' Crea, acomoda y agrega los controles declarados en los archivos de diseñador de la forma,
 ' con las columnas que el código lee de cada grid.
 Partial Public Class FrmAlm06
     Inherits System.Windows.Forms.Form

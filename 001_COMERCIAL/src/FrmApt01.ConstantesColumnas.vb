@@ -3,7 +3,7 @@ Partial Public Class FrmApt01
     Inherits System.Windows.Forms.Form
 
     ' Resultados de AutorizaProceso (1 pasa, 2 sin privilegio) y métodos de costeo del producto
-    ' (1 PEPS, como lo lee ClsFuncionesTK.13; 2 el otro caso que atiende esa misma función).
+    ' (1 PEPS, como lo lee ClsFuncionesTK.dCostoMP; 2 el otro caso que atiende esa misma función).
     Private Enum ExisteConfig
         Existe = 1
         SinPrivilegios = 2

@@ -95,7 +95,7 @@ Partial Public Class FrmGen22
                 dgvAsignacion.Rows.Clear()
 
                 For i As Integer = 0 To dtsCupones.Rows.Count - 1
-                    ' Same columns as the capture (FrmGen22.2), saved flag "1", and the capture's ident in column 16.
+                    ' Same columns as the capture (txtCodPrin_KeyPress), saved flag "1", and the capture's ident in column 16.
                     dgvAsignacion.Rows.Add(dtsCupones(i).Item("id"), dtsCupones(i).Item("Cod_barra"), dtsCupones(i).Item("CCODIGOPRODUCTO"), dtsCupones(i).Item("nomactiv"), dtsCupones(i).Item("Num_piezas"), dtsCupones(i).Item("Num_bulto"), FormatDateTime(dtsCupones(i).Item("horacap"), DateFormat.ShortTime), dtsCupones(i).Item("codactiv"), "1", dtsCupones(i).Item("abrevia"), dtsCupones(i).Item("min_ci"), FormatDateTime(dtsCupones(i).Item("fecha"), DateFormat.ShortDate), FormatDateTime(dtsCupones(i).Item("fechatra"), DateFormat.ShortDate), dtsCupones(i).Item("cost_act"), dtsCupones(i).Item("minu_act"), dtsCupones(i).Item("orden"), dtsCupones(i).Item("ident"))
                     ' This adds onto whatever txtTotalMin already holds, and nothing here resets
                     ' it.

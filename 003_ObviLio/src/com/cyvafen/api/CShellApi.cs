@@ -2,7 +2,7 @@ using com.cyvafen.api.support;
 
 namespace com.cyvafen.api {
     /// <summary>
-    /// Entry of the protection runtime used by 001 (17.AcercaDe). Each request goes through
+    /// Entry of the protection runtime used by 001 (FrmGen17). Each request goes through
     /// CShellApiBase.invoke and CyvaFenX.dll, named by its method, like the rest of the layer.
     /// </summary>
     public class CShellApi : CShellApiBase {

@@ -7,7 +7,7 @@ Imports System.ServiceModel.Channels
 Partial Public Class FrmVts07
     Inherits System.Windows.Forms.Form
 
-    Private Sub TstVerFac_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFactura.Click
+    Private Sub tsbFactura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbFactura.Click
         Try
             If dgvFacturasP.RowCount > 0 Then
                 cmbTipo.Enabled = dgvFacturasP.RowCount <> 0

@@ -325,7 +325,7 @@ Public Class VentasTests
                     Dim fila As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9201")
                     Assert.Equal("Torton", CStr(fila.Cells("Column14").Value))
                     fila.Cells("Column4").Value = True
-                    Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbFactura_Click", frm, EventArgs.Empty)
                     Pausa(3)
                     Dim documento As Panel = CType(Campo(frm, "Panel3"), Panel)
                     Dim salir As ToolStripButton = CType(Campo(frm, "tsbSalir"), ToolStripButton)
@@ -379,7 +379,7 @@ Public Class VentasTests
                     Pausa(1)
                     Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
                     dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9203").Cells("Column4").Value = True
-                    Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbFactura_Click", frm, EventArgs.Empty)
                     Pausa(3)
                     Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
                     Pausa(1)
@@ -412,7 +412,7 @@ Public Class VentasTests
                     Assert.Equal("Remisión", CType(Campo(frm, "cmbTipo"), ComboBox).Text)
                     Dim dgv As DataGridView = CType(Campo(frm, "dgvFacturasP"), DataGridView)
                     dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9402").Cells("Column4").Value = True
-                    Llama(frm, "TstVerFac_Click", frm, EventArgs.Empty)
+                    Llama(frm, "tsbFactura_Click", frm, EventArgs.Empty)
                     Pausa(3)
                     Assert.StartsWith("Fecha Remisión", CType(Campo(frm, "bdi"), Label).Text)
                     Assert.Equal(esperado, CDbl(CType(Campo(frm, "lblFolio"), Label).Text))

@@ -7,7 +7,7 @@ Partial Public Class FrmVts07
     Inherits System.Windows.Forms.Form
     'Variables Locales Para Conexiones, acciones y movimientos
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbGuardar.Click
+    Private Sub TsbGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbGuardar.Click
         Try
             Dim doc_orig, cpListaPaquete, conceptoPredeterm As String
             Dim cvariable As Long

@@ -336,7 +336,7 @@ Public Class VentasTests
                     Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
                     Assert.Equal(100.0, CDbl(partidas.Item("precio", 0).Value))
                     folio = CType(Campo(frm, "lblFolio"), Label).Text
-                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    Llama(frm, "TsbGuardar_Click", frm, EventArgs.Empty)
                     Pausa(1)
                     Assert.Contains("El registro se grabo correctamente", avisos)
                     Llama(frm, "PictureBox4_Click", frm, EventArgs.Empty)
@@ -381,7 +381,7 @@ Public Class VentasTests
                     dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Cfolio").Value) = "9203").Cells("Column4").Value = True
                     Llama(frm, "tsbFactura_Click", frm, EventArgs.Empty)
                     Pausa(3)
-                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    Llama(frm, "TsbGuardar_Click", frm, EventArgs.Empty)
                     Pausa(1)
                 End Sub)
             End Sub)
@@ -421,7 +421,7 @@ Public Class VentasTests
                     Assert.Equal(5.0, CDbl(partidas.Item("cant", 0).Value))
                     Assert.Empty(avisos)
                     Assert.True(CType(Campo(frm, "TsbGuardar"), ToolStripButton).Enabled)
-                    Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
+                    Llama(frm, "TsbGuardar_Click", frm, EventArgs.Empty)
                     Pausa(1)
                     Assert.Contains("El registro se grabo correctamente", avisos)
                 End Sub)

@@ -144,7 +144,7 @@ Partial Public Class FRMPLN04
         getDetalles()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles cbSelectTodos.CheckedChanged
+    Private Sub cbSelectTodos_CheckedChanged(sender As Object, e As EventArgs) Handles cbSelectTodos.CheckedChanged
 
         ' SetCheckState sets Indeterminate when rows differ, which also raises this event;
         ' skipping that state keeps a mixed selection from being overwritten.

@@ -130,7 +130,7 @@ Partial Public Class FrmApt01
         End If
     End Sub
 
-    Private Sub ToolStripButton19_Click(sender As Object, e As EventArgs) Handles tsbMasivoCarga.Click
+    Private Sub tsbMasivoCarga_Click(sender As Object, e As EventArgs) Handles tsbMasivoCarga.Click
         pnlAsignacionMasiva.Location = New Point(778, 102)
         pnlAsignacionMasiva.BringToFront()
         pnlAsignacionMasiva.Visible = 1
@@ -216,7 +216,7 @@ Partial Public Class FrmApt01
 
     End Sub
 
-    Private Sub TextBox3_TextChanged(sender As Object, e As EventArgs) Handles txtLoteCom.TextChanged
+    Private Sub txtLoteCom_TextChanged(sender As Object, e As EventArgs) Handles txtLoteCom.TextChanged
 
     End Sub
 

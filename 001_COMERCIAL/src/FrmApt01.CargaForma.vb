@@ -115,11 +115,11 @@ Partial Public Class FrmApt01
     ''' An exception thrown here does not reach the Catch in Load; it arrives in RunWorkerCompleted
     ''' as e.Error.
     ''' </summary>
-    Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwMovimientos.DoWork
+    Private Sub bgwMovimientos_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwMovimientos.DoWork
         llenarTablas()
     End Sub
 
-    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMovimientos.RunWorkerCompleted
+    Private Sub bgwMovimientos_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMovimientos.RunWorkerCompleted
         ' This runs whether or not llenarTablas succeeded, so the form is always unlocked once the
         ' worker ends.
         iclsLlenaControl.BloqueaControl(Me, 0)

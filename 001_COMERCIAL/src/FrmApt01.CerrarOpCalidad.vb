@@ -7,7 +7,7 @@ Partial Public Class FrmApt01
 
 #End Region
 
-    Private Sub tsbMezcla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCerrarOp.Click
+    Private Sub tsbCerrarOp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCerrarOp.Click
         Try
             Dim resultado As Integer, strMensajeVentana As Byte
             Dim msg As String

@@ -11,7 +11,7 @@ Imports System.Math
 Partial Public Class FrmApt01
     Inherits System.Windows.Forms.Form
 
-    Private Sub ToolStripButton11_Click(sender As Object, e As EventArgs) Handles tsbAceptarMovEnl.Click
+    Private Sub tsbAceptarMovEnl_Click(sender As Object, e As EventArgs) Handles tsbAceptarMovEnl.Click
 
         Try
             Dim dts As DataSet

@@ -471,7 +471,7 @@ Public Class FrmConfiguraRpt
 
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles rdbFolio.CheckedChanged
+    Private Sub rdbFolio_CheckedChanged(sender As Object, e As EventArgs) Handles rdbFolio.CheckedChanged
 
     End Sub
 
@@ -480,7 +480,7 @@ Public Class FrmConfiguraRpt
     ''' the other is checked. This handler clears the other one by hand and switches which inputs
     ''' are enabled.
     ''' </summary>
-    Private Sub RadioButton2_Click(sender As Object, e As EventArgs) Handles rdbFolio.Click
+    Private Sub rdbFolio_Click(sender As Object, e As EventArgs) Handles rdbFolio.Click
 
         rdbFecha.Checked = False
 
@@ -496,7 +496,7 @@ Public Class FrmConfiguraRpt
     ''' This mirrors the folio handler. It unchecks folio, disables the folio range and re-enables
     ''' the date pickers.
     ''' </summary>
-    Private Sub RadioButton1_Click(sender As Object, e As EventArgs) Handles rdbFecha.Click
+    Private Sub rdbFecha_Click(sender As Object, e As EventArgs) Handles rdbFecha.Click
 
         rdbFolio.Checked = False
 

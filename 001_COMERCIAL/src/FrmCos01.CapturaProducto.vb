@@ -62,7 +62,7 @@ Partial Public Class FrmCos01
 
     End Sub
 
-    Private Sub TextBox13_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPorVariable.TextChanged
+    Private Sub txtPorVariable_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPorVariable.TextChanged
 
     End Sub
 End Class

@@ -110,7 +110,7 @@ Partial Public Class FrmCos01
         sumaGrid = FormatNumber(suma, txtDecimal.Text, TriState.False, TriState.True, TriState.False)
     End Function
 
-    Private Sub tstGrafico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbGrafico.Click
+    Private Sub tsbGrafico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbGrafico.Click
 
         FrmIng14.Gcodigo = txtCodigoP.Text
         Gcampo2 = txtNombreP.Text

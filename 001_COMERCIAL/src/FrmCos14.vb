@@ -419,7 +419,7 @@ Public Class FrmCos14
         End Try
     End Sub
 
-    Private Sub rdbDirecto_CheckedChanged(sender As Object, e As EventArgs) Handles rdbGIF.CheckedChanged
+    Private Sub rdbGIF_CheckedChanged(sender As Object, e As EventArgs) Handles rdbGIF.CheckedChanged
 
     End Sub
 

@@ -86,7 +86,7 @@ Partial Public Class FrmEmb01
         End Try
 
     End Sub
-    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TbCEmb.SelectedIndexChanged
+    Private Sub TbCEmb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TbCEmb.SelectedIndexChanged
         banderaAgregar = TbCEmb.SelectedIndex
         'cada que cambie el tab ejecuta la función limpia
         limpia()

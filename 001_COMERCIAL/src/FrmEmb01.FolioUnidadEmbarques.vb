@@ -11,7 +11,7 @@ Partial Public Class FrmEmb01
     ''' Resets the screen for a new shipment: all groups are open and only Agregar and Aceptar are
     ''' enabled.
     ''' </summary>
-    Private Sub tstcancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstNuevo.Click
+    Private Sub tstNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstNuevo.Click
         Try
             Call nuevo()
             Call limpia()
@@ -253,7 +253,7 @@ Partial Public Class FrmEmb01
         End If
     End Sub
 
-    Private Sub dgvEmbarques_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvEmbarques.CellContentClick
+    Private Sub dgvEmbarques_CellContentClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvEmbarques.CellContentClick
 
         Try
             If dgvEmbarques.RowCount > 0 Then

@@ -371,7 +371,7 @@ Public Class FrmEti01
     ''' <summary>
     ''' Through its Handles clause this runs on ValueChanged.
     ''' </summary>
-    Private Sub nudAlto_VisibleChanged(sender As Object, e As EventArgs) Handles nudAlto.ValueChanged
+    Private Sub nudAlto_ValueChanged(sender As Object, e As EventArgs) Handles nudAlto.ValueChanged
         Me.pnlEtiqueta.Height = Convert.ToInt32(nudAlto.Value)
     End Sub
 

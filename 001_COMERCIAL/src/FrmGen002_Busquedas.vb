@@ -142,7 +142,7 @@ Public Class FrmGen002_Busquedas
     End Sub
 
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles BuscaDat.TextChanged
+    Private Sub BuscaDat_TextChanged(sender As Object, e As EventArgs) Handles BuscaDat.TextChanged
 
         Dim sBuscacadena = "*" & BuscaDat.Text & "*"
 

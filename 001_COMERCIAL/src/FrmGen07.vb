@@ -59,7 +59,7 @@ Public Class FrmGen07
     anterior = dgvUsuarios.Item("clave", dgvUsuarios.CurrentRow.Index).Value
   End Sub
 
-  Private Sub dgvUsusarios_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvUsuarios.CellEndEdit
+  Private Sub dgvUsuarios_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvUsuarios.CellEndEdit
     Try
       ren11 = dgvUsuarios.CurrentRow.Index
       acceso1 = dgvUsuarios.Item("Acceso", ren11).Value
@@ -84,7 +84,7 @@ Public Class FrmGen07
     End Try
   End Sub
 
-  Private Sub dgvUsusarios_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvUsuarios.CellEnter
+  Private Sub dgvUsuarios_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvUsuarios.CellEnter
     If e.ColumnIndex = 6 Or e.ColumnIndex = 7 Or e.ColumnIndex = 14 Then
     Else
     End If
@@ -265,7 +265,7 @@ Public Class FrmGen07
     End Try
   End Sub
 
-  Private Sub dgvUsusarios_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvUsuarios.EditingControlShowing
+  Private Sub dgvUsuarios_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvUsuarios.EditingControlShowing
     ' referenciamos el KeyPress(evento del textbox)
     'cuando se muestra la edición del datagriview
     RemoveHandler e.Control.KeyPress, New KeyPressEventHandler(AddressOf Valid)

@@ -103,7 +103,7 @@ Partial Public Class FrmGen08
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles chkActPermisos.CheckedChanged
+    Private Sub chkActPermisos_CheckedChanged(sender As Object, e As EventArgs) Handles chkActPermisos.CheckedChanged
 
         ' CheckState > 0 covers both Checked and Indeterminate.
         If chkActPermisos.CheckState > 0 Then
@@ -124,7 +124,7 @@ Partial Public Class FrmGen08
 
     End Sub
 
-    Private Sub TextBox3_TextChanged(sender As Object, e As EventArgs) Handles txtDiaExpira.TextChanged
+    Private Sub txtDiaExpira_TextChanged(sender As Object, e As EventArgs) Handles txtDiaExpira.TextChanged
 
     End Sub
 

@@ -183,7 +183,7 @@ Partial Public Class FrmGen08
         Tupla = e.RowIndex
     End Sub
 
-    Private Sub DataGridView2_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEntregas.CellContentClick
+    Private Sub dgvEntregas_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEntregas.CellContentClick
 
     End Sub
 
@@ -402,7 +402,7 @@ Partial Public Class FrmGen08
         End Try
     End Sub
 
-    Private Sub TextBox11_TextChanged(sender As Object, e As EventArgs) Handles txtDesConcepEnt.TextChanged
+    Private Sub txtDesConcepEnt_TextChanged(sender As Object, e As EventArgs) Handles txtDesConcepEnt.TextChanged
 
 
     End Sub

@@ -75,7 +75,7 @@ Partial Public Class FrmGen08
         sLetraIdent = txtIdEmpresa.Text
     End Sub
 
-    Private Sub CellContentClick_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvUsuarios.CellContentClick
+    Private Sub dgvUsuarios_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvUsuarios.CellContentClick
         ' Column 2 decides the outcome: "0" shows the tick image (column 1) and stores "1" in
         ' column 2, and any other value shows the blank image and stores "0".
         If dgvUsuarios.CurrentRow.Cells(2).Value = "0" Then

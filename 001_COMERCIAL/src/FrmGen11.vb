@@ -99,7 +99,7 @@ Public Class FrmGen11
         Call buscaProd()
     End Sub
 
-    Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles nupCopias.ValueChanged
+    Private Sub nupCopias_ValueChanged(sender As Object, e As EventArgs) Handles nupCopias.ValueChanged
 
     End Sub
 
@@ -320,7 +320,7 @@ Public Class FrmGen11
         End Try
     End Sub
 
-    Private Sub ToolStripButton1_MouseMove(sender As Object, e As MouseEventArgs) Handles tsbDoctos.MouseMove
+    Private Sub tsbDoctos_MouseMove(sender As Object, e As MouseEventArgs) Handles tsbDoctos.MouseMove
         Try
             Dim ruta As String = (FrmPrincipal.PRutaEmpresa + "\Documentos\EstrucProducto\")
             ' For this system type the folder is taken relative to the application's startup path.

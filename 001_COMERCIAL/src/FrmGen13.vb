@@ -100,7 +100,7 @@ Public Class FrmGen13
         End Try
     End Sub
 
-    Private Sub BackgroundWorker2_RunWorkerCmpleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
+    Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         Try
             ' RunWorkerCompleted runs on the UI thread, so the grid is bound here and not in
             ' DoWork.

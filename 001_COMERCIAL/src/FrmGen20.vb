@@ -110,7 +110,7 @@ Public Class FrmGen20
     ''' <summary>
     ''' Despite its name, this handler is wired to the export button.
     ''' </summary>
-    Private Sub tsbSalir_Click(sender As Object, e As EventArgs) Handles tsbExports.Click
+    Private Sub tsbExports_Click(sender As Object, e As EventArgs) Handles tsbExports.Click
         iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "Exportando... Por favor espere.", vbSystemModal)
         Dim hilo = New ClsAutomatizacionOffice
         hilo.ExportarGridAExcel(DgvActividades, "LISTADO DE ACTIVIDADES", "", "Para la importación utiliza este formato...", "")
@@ -190,11 +190,11 @@ Public Class FrmGen20
         iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "", 16)
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtCosto.TextChanged
+    Private Sub txtCosto_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtCosto.TextChanged
 
     End Sub
 
-    Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCosto.KeyPress
+    Private Sub txtCosto_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCosto.KeyPress
         iCLSLlenaControl.numeros(e, txtCosto, 13, OdbConnection.iDecimalesUnidades)
     End Sub
 

@@ -44,7 +44,7 @@ Partial Public Class FrmGen22
         End If
     End Sub
 
-    Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles dtpFechaLab.ValueChanged
+    Private Sub dtpFechaLab_ValueChanged(sender As Object, e As EventArgs) Handles dtpFechaLab.ValueChanged
         Dim dFecha As Date = dtpFechaLab.Value
         Dim iDia As Integer
         ' DayOfWeek runs from 0 for Sunday to 6 for Saturday, so sDia needs seven entries starting

@@ -104,10 +104,10 @@ Partial Public Class FrmGen29
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdIni.Click
+    Private Sub btnProdIni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdIni.Click
         catProd("inicio")
     End Sub
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdFin.Click
+    Private Sub btnProdFin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdFin.Click
         catProd("fin")
     End Sub
     Private Sub btnProcIni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcIni.Click

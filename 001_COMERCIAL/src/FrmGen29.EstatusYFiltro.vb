@@ -3,7 +3,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class FrmGen29
     Inherits System.Windows.Forms.Form
 
-    Private Sub rdoFEmbarques_Click(sender As Object, e As EventArgs) Handles rdoEstatus.Click
+    Private Sub rdoEstatus_Click(sender As Object, e As EventArgs) Handles rdoEstatus.Click
         Dim dtavanze As DataTable
         Dim dtestatus As DataTable
         Dim i, j, k, l As Integer
@@ -123,11 +123,11 @@ Partial Public Class FrmGen29
         End Try
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles rdoConsumos.CheckedChanged
+    Private Sub rdoConsumos_CheckedChanged(sender As Object, e As EventArgs) Handles rdoConsumos.CheckedChanged
     End Sub
 
 
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles rdoEntregas.CheckedChanged
+    Private Sub rdoEntregas_CheckedChanged(sender As Object, e As EventArgs) Handles rdoEntregas.CheckedChanged
     End Sub
 
     ''' <summary>

@@ -67,13 +67,13 @@ Partial Public Class FrmGen29
         Call catOrden("inicio")
     End Sub
 
-    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles btnOrdFin.Click
+    Private Sub btnOrdFin_Click(sender As System.Object, e As System.EventArgs) Handles btnOrdFin.Click
         Call catOrden("fin")
     End Sub
 
 
 
-    Private Sub RadioButton2_CheckedChanged_1(sender As System.Object, e As System.EventArgs) Handles rdbOrdProd.CheckedChanged
+    Private Sub rdbOrdProd_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rdbOrdProd.CheckedChanged
 
     End Sub
 
@@ -81,7 +81,7 @@ Partial Public Class FrmGen29
     ''' Each filter handler enables only its own pair of text boxes and buttons, so only the checked
     ''' filter can be edited.
     ''' </summary>
-    Private Sub RadioButton2_Click(sender As System.Object, e As System.EventArgs) Handles rdbOrdProd.Click
+    Private Sub rdbOrdProd_Click(sender As System.Object, e As System.EventArgs) Handles rdbOrdProd.Click
         rdbOrdProd.Checked = 1
         rdbProd.Checked = 0
         rdbProc.Checked = 0

@@ -147,10 +147,10 @@ Public Class FrmIng02
     Private Sub ToolStripButton7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbBaja.Click
         baja()
     End Sub
-    Private Sub TxbClave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtClave.KeyPress
+    Private Sub TxtClave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtClave.KeyPress
         iclsLlenaControl.Letras(e, TxtClave, 100)
     End Sub
-    Private Sub TxbNombre_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtNombre.KeyPress
+    Private Sub TxtNombre_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtNombre.KeyPress
         iclsLlenaControl.Letras(e, TxtNombre, 100)
     End Sub
     Private Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstSalir.Click

@@ -141,7 +141,7 @@ Public Class FrmIng03
 
     End Sub
 
-    Private Sub TxbClave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtClave.KeyPress
+    Private Sub txtClave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtClave.KeyPress
         Enter1(e)
     End Sub
 
@@ -171,7 +171,7 @@ Public Class FrmIng03
         Return Decimal.Parse(valor, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
-    Private Sub TxbClave_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtClave.LostFocus
+    Private Sub txtClave_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtClave.LostFocus
         If iclsdevuelveDts.DevuelveBand("*", "moldes", "WHERE cve_molde ='" & Texto(txtClave.Text) & "'") = 1 And operacion = "nuevo" Then
             iclsLlenaControl.Mensaje(LblInfo, imgInfo, "La clave del centro de operación ya existe", ClsLetrasMsg.Advertencia)
             imgInfo.Focus()

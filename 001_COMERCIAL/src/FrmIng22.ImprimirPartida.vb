@@ -10,7 +10,7 @@ Partial Public Class FrmIng22
     ''' confirms. It rebuilds each label on pnlEtiqueta, writes one row per label into the cupon
     ''' table, then raises each coupon's print count and logs a print or reprint entry.
     ''' </summary>
-    Private Sub btnImpInd_Click(sender As Object, e As EventArgs) Handles btnImprimirPartida.Click
+    Private Sub btnImprimirPartida_Click(sender As Object, e As EventArgs) Handles btnImprimirPartida.Click
         Dim cod_barras As String = ""
         Dim id_tipo_cupon As String = ""
         Dim arrBytDatDec() As Byte

@@ -7,7 +7,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class FrmPln02
     Inherits System.Windows.Forms.Form
 
-    Private Sub AgrupadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TsmAgrupado.Click
+    Private Sub TsmAgrupado_Click(sender As Object, e As EventArgs) Handles TsmAgrupado.Click
         Try
             Dim XEmpresa As String = Trim(FrmPrincipal.PNomEmpresa)
             Dim XSerieDoc As String = txtSerieDoc.Text.Trim()

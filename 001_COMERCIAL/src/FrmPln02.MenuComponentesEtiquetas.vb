@@ -1,7 +1,7 @@
 Partial Public Class FrmPln02
     Inherits System.Windows.Forms.Form
 
-    Private Sub AgrupadoComponentesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TsmAgrupadoComponentes.Click
+    Private Sub TsmAgrupadoComponentes_Click(sender As Object, e As EventArgs) Handles TsmAgrupadoComponentes.Click
         Try
             Dim fecha As String
             Dim FechaTurnoI As String
@@ -133,12 +133,12 @@ Partial Public Class FrmPln02
         End Try
     End Sub
 
-    Private Sub EtiquetasDeProductosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TsmEtiquetasDeProductos.Click
+    Private Sub TsmEtiquetasDeProductos_Click(sender As Object, e As EventArgs) Handles TsmEtiquetasDeProductos.Click
         Dim FRptEti03 As String = "rpt Eti 03.rdlc"
         Call imprimeEtiquetas(FRptEti03)
     End Sub
 
-    Private Sub EtiquetaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TsmEtiqueta.Click
+    Private Sub TsmEtiqueta_Click(sender As Object, e As EventArgs) Handles TsmEtiqueta.Click
         Dim FRptEti04 As String = "rpt Eti 04.rdlc"
         Call imprimeEtiquetas(FRptEti04)
     End Sub

@@ -4,7 +4,7 @@ Imports Comercial.Funciones
 Partial Public Class FrmPln02
     Inherits System.Windows.Forms.Form
 
-    Private Sub PorProductoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TsmPorProducto.Click
+    Private Sub TsmPorProducto_Click(sender As Object, e As EventArgs) Handles TsmPorProducto.Click
 
         Try
             Dim Cliente As Integer

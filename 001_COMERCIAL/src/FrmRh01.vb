@@ -343,7 +343,7 @@ Public Class FrmRh01
         End Try
     End Sub
 
-    Private Sub cmbTurno_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTurnos.SelectedIndexChanged
+    Private Sub cmbTurnos_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTurnos.SelectedIndexChanged
         Call Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "")
     End Sub
 

@@ -15,7 +15,7 @@ Partial Public Class FrmVts07
     ''' Looks up a document through the search dialog and fills the header fields and item grid. If
     ''' nothing is picked, Panel3 is shown again and the toolbar buttons are re-enabled.
     ''' </summary>
-    Private Sub tstCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbVer.Click
+    Private Sub tsbVer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbVer.Click
         Try
             IClsLlenaControl.Mensaje(LblInfo, PictureBox2)
             ' These stay disabled after a document loads. Only an empty selection, in the Else
@@ -164,7 +164,7 @@ Partial Public Class FrmVts07
 
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPedido.Click
+    Private Sub tsbPedido_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPedido.Click
         Try
             bdi.Text = "Pedidos para Facturar"
             dgvFacturasP.Rows.Clear()

@@ -1,7 +1,7 @@
 Partial Public Class FrmVts07
     Inherits System.Windows.Forms.Form
 
-    Private Sub ToolStripButton1_Click_2(sender As Object, e As EventArgs) Handles tsbEmbarques.Click
+    Private Sub tsbEmbarques_Click(sender As Object, e As EventArgs) Handles tsbEmbarques.Click
         IClsLlenaControl.Mensaje(Me.LblInfo, Me.PictureBox2, "", 5)
         ' Set before the reload below so the list state is already marked as shipments when
         ' llenarGridFactura runs.

@@ -169,7 +169,7 @@ Partial Public Class FrmVts08
         End If
     End Sub
 
-    Private Sub CheckBox13_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkFecha.CheckedChanged
+    Private Sub chkFecha_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkFecha.CheckedChanged
         If chkFecha.Checked = True Then
             dtpFech1.Enabled = True
         Else

@@ -66,7 +66,7 @@ Partial Public Class FrmVts08
     ''' With nothing selected, SelectedItems(0) throws; the message is shown instead of opening a
     ''' file.
     ''' </summary>
-    Private Sub ListView1_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lswDoctos.MouseDoubleClick
+    Private Sub lswDoctos_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lswDoctos.MouseDoubleClick
         Try
             Dim archivo As String = FrmPrincipal.PRutaEmpresa & "\Documentos\Pedidos\" & lswDoctos.SelectedItems(0).Text
             archivo = My.Application.Info.DirectoryPath & archivo
@@ -238,7 +238,7 @@ Partial Public Class FrmVts08
         End Try
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles txtDivPart.TextChanged
+    Private Sub txtDivPart_TextChanged(sender As Object, e As EventArgs) Handles txtDivPart.TextChanged
 
     End Sub
 

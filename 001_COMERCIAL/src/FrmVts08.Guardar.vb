@@ -1,7 +1,7 @@
 Partial Public Class FrmVts08
     Inherits System.Windows.Forms.Form
 
-    Private Sub tstActualizar_Click(sender As Object, e As EventArgs) Handles tsbGuardar.Click
+    Private Sub tsbGuardar_Click(sender As Object, e As EventArgs) Handles tsbGuardar.Click
         Try
 
             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "", 4)

@@ -1,7 +1,7 @@
 Partial Public Class FrmVts08
     Inherits System.Windows.Forms.Form
 
-    Private Sub ToolStripButton9_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbaceptar.Click
+    Private Sub tsbaceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbaceptar.Click
 
         If chkMovadmon.Checked Then
             PicCred.Visible = True
@@ -82,7 +82,7 @@ Partial Public Class FrmVts08
         End Try
     End Sub
 
-    Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDivPart.KeyPress
+    Private Sub txtDivPart_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDivPart.KeyPress
         If rdbPzaOrd.Checked Then
             ' This is true for every key except Backspace, so Backspace always passes unfiltered.
             If Asc(e.KeyChar) = Keys.Back = False Then

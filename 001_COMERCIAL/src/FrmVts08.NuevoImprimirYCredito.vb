@@ -20,7 +20,7 @@ Partial Public Class FrmVts08
     End Sub
 
 
-    Private Sub TstNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbNuevo.Click
+    Private Sub TsbNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbNuevo.Click
         Try
             ' The ids are reset before clearing the form so the new order keeps nothing from one
             ' loaded earlier.
@@ -116,7 +116,7 @@ Partial Public Class FrmVts08
         tsbverif.Enabled = btn8
     End Sub
 
-    Private Sub tstPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPrint.Click
+    Private Sub tsbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPrint.Click
         Try
             Dim book As String
             If sTipoSistema = "AdminPAQ" Then
@@ -230,7 +230,7 @@ Partial Public Class FrmVts08
         exportarExcelDetalle(dt1, dt1)
     End Sub
 
-    Private Sub tstverif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbverif.Click
+    Private Sub tsbverif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbverif.Click
         ' Without a folio there is no order whose total can be checked.
         If txtFolio.Text = "" Then
             ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "Se debe cargar un pedido", 1)

@@ -155,7 +155,7 @@ Partial Public Class FRMPLN04
         End If
         getFolios()
     End Sub
-    Private Sub dgvPedidos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPedidos.CellContentClick
+    Private Sub dgvPedidos_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPedidos.CellContentClick
         ' The box just clicked is committed first, so the folio list below counts it.
         dgvPedidos.CommitEdit(DataGridViewDataErrorContexts.Commit)
         ' Only clicks in column index 5 toggle a row, so that index must stay aligned with the

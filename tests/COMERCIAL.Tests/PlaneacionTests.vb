@@ -624,7 +624,7 @@ Public Class PlaneacionTests
                 Dim fila As DataGridViewRow = pedidos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = folio)
                 pedidos.CurrentCell = fila.Cells(3)
                 fila.Cells(3).Value = True
-                Llama(frm, "dgvPedidos_CellClick", pedidos, New DataGridViewCellEventArgs(3, fila.Index))
+                Llama(frm, "dgvPedidos_CellContentClick", pedidos, New DataGridViewCellEventArgs(3, fila.Index))
             Next
             Llama(frm, "tsbAgrupar_Click", frm, EventArgs.Empty)
             Assert.Empty(avisos)

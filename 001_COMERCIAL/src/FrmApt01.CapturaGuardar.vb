@@ -69,7 +69,7 @@ Partial Public Class FrmApt01
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub ToolStripButton8_Click(sender As System.Object, e As System.EventArgs) Handles tsbSalir.Click
+    Private Sub tsbSalir_Click(sender As System.Object, e As System.EventArgs) Handles tsbSalir.Click
         Me.Close()
     End Sub
     Private Sub TxtTipo_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtTipo.KeyUp
@@ -86,7 +86,7 @@ Partial Public Class FrmApt01
             Case Keys.Enter : buscaAlmacen()
         End Select
     End Sub
-    Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs) Handles tsbNuevo.Click
+    Private Sub tsbNuevo_Click(sender As System.Object, e As System.EventArgs) Handles tsbNuevo.Click
         Try
             nuevo()
             txtCant.Enabled = True

@@ -147,7 +147,7 @@ Partial Public Class FrmApt01
         Next
     End Sub
 
-    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCancelarMovEnl.Click
+    Private Sub tsbCancelarMovEnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCancelarMovEnl.Click
         PnlMovAuto.Visible = False
         tstMenu.Enabled = True
         grbEncabezado.Enabled = True
@@ -155,7 +155,7 @@ Partial Public Class FrmApt01
         dgvMovExtra.Rows.Clear()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAceptarCalidad.Click
+    Private Sub tsbAceptarCalidad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAceptarCalidad.Click
         pnlAutoriza.Enabled = True
         btnCancela.Enabled = True
         autorizar()
@@ -221,7 +221,7 @@ Partial Public Class FrmApt01
     End Sub
 
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnCancela.Click
+    Private Sub btnCancela_Click(sender As Object, e As EventArgs) Handles btnCancela.Click
         pnlAutoriza.Visible = False
         tsbGuardar.Enabled = False
         tstMenu.Enabled = False

@@ -97,7 +97,7 @@ Partial Public Class FrmCos01
     ''' Export runs only once a product has filled DgvComponentes. Excel is left open and visible
     ''' for the user.
     ''' </summary>
-    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles tsbExporta.Click
+    Private Sub tsbExporta_Click(sender As Object, e As EventArgs) Handles tsbExporta.Click
         If DgvComponentes.RowCount > 0 Then
 
             Dim oApp As Excel.Application

@@ -32,7 +32,7 @@ Partial Public Class FrmCos01
         txtPorVariable.Text = "0"
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCatGastos.Click
+    Private Sub tsbCatGastos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbCatGastos.Click
         FrmCos15.ShowDialog()
     End Sub
 
@@ -120,7 +120,7 @@ Partial Public Class FrmCos01
         FrmIng14.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAfecta.Click
+    Private Sub tsbAfecta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAfecta.Click
         Dim tipoMetodo As String
         If txtCodigoP.Text <> "" AndAlso txtCostoProd.Text <> "" AndAlso txtCostoProd.Text <> 0 Then
             Dim codigoSql As String = txtCodigoP.Text.Replace("'", "''")

@@ -52,7 +52,7 @@ Partial Public Class FrmCos08
         End Try
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbAgregar.Click
+    Private Sub tsbAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbAgregar.Click
         ValidaSesion()
         Try
             PnlRango.Visible = True

@@ -181,7 +181,7 @@ Partial Public Class FrmEmb01
 
     End Sub
 
-    Private Sub MoverUnidadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles moverUnidad.Click
+    Private Sub moverUnidad_Click(sender As Object, e As EventArgs) Handles moverUnidad.Click
         Try
             'verificando que el estatus no este cerrado manualmente
             If txtEstatus.Text = "1" Then

@@ -95,7 +95,7 @@ Partial Public Class FrmEmb01
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles tstSuspencion.Click
+    Private Sub tstSuspencion_Click(sender As System.Object, e As System.EventArgs) Handles tstSuspencion.Click
         Try
             If dgvDocumento.RowCount > 0 Then
 

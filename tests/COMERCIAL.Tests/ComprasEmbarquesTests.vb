@@ -739,7 +739,7 @@ Public Class ComprasEmbarquesTests
                 CType(Campo(hoja, "txtPwd"), TextBox).Text = "admin"
                 Dim motivo As ComboBox = CType(Campo(hoja, "CmbMotivo"), ComboBox)
                 motivo.SelectedIndex = motivo.Items.Cast(Of DataRowView).ToList().FindIndex(Function(o) CInt(o("Ident")) = 9821)
-                Llama(hoja, "ToolStripButton1_Click", hoja, EventArgs.Empty)
+                Llama(hoja, "tstSuspencion_Click", hoja, EventArgs.Empty)
                 Assert.Empty(avisos)
                 Assert.Equal(1, Sql("SELECT cfolio FROM seguimientolog WHERE cfolio=@p0 AND estado=53 AND observacio=@p0", 9821).Rows.Count)
             End Using
@@ -785,7 +785,7 @@ Public Class ComprasEmbarquesTests
                                 End Sub
                     marca("L9831") : marca("L9832")
                     Using EligeEnBusqueda("9833", avisos)
-                        Llama(hoja, "MoverUnidadToolStripMenuItem_Click", hoja, EventArgs.Empty)
+                        Llama(hoja, "moverUnidad_Click", hoja, EventArgs.Empty)
                     End Using
                     Assert.True(avisos.Count = 0, CType(Campo(hoja, "LblInfo"), Label).Text & String.Join(" | ", avisos))
                     Assert.Equal(9833, CInt(Sql("SELECT Unidad FROM doc_embarque WHERE Folio=9831").Rows(0)(0)))

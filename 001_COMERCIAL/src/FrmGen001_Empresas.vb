@@ -81,7 +81,7 @@ Public Class FrmGen001_Empresas
         End Try
     End Sub
 
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Salir.Click
+    Private Sub Salir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Salir.Click
 
         If OdbConnection.bIniciaSDK = True Then
             If OdbConnection.bFrmEmpresa = True Then

@@ -152,7 +152,7 @@ Public Class InicioTests
                 Sub(frm)
                     Dim grd As DataGridView = CType(Campo(frm, "GrdEmpresas"), DataGridView)
                     Assert.Contains("EMPRESA DEMO SA DE CV", grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Cnombree01").Value.ToString.Trim))
-                    Llama(frm, "ToolStripButton6_Click", frm, EventArgs.Empty)
+                    Llama(frm, "Salir_Click", frm, EventArgs.Empty)
                 End Sub)
         Finally
             OdbConnection.sBaseDatos = "adEmpresaDemo"

@@ -90,7 +90,7 @@ Public Class FrmGen07
     End If
   End Sub
 
-  Private Sub dgvUsusarios_Click(sender As Object, e As EventArgs) Handles dgvUsuarios.Click
+  Private Sub dgvUsuarios_Click(sender As Object, e As EventArgs) Handles dgvUsuarios.Click
     Try
       Dim obj As Integer = dgvUsuarios.Item("totalOpc", dgvUsuarios.CurrentRow.Index).Value
         op = 1

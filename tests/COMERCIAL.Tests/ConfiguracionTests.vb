@@ -234,7 +234,7 @@ Public Class ConfiguracionTests
             Dim grid = CType(Campo(frm, "dgvUsuarios"), DataGridView)
             Dim renglon = Function(clave As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("cClave2").Value).Trim = clave).Cells(0)
             grid.CurrentCell = renglon("USRD")
-            Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
+            Llama(frm, "dgvUsuarios_Click", frm, EventArgs.Empty)
             Assert.Equal("LUIS", CType(Campo(frm, "txtNombre"), TextBox).Text)
             Assert.True(CType(Campo(frm, "chkSSL"), CheckBox).Checked)
             CType(Campo(frm, "txtMaterno"), TextBox).Text = "SOTO"
@@ -246,7 +246,7 @@ Public Class ConfiguracionTests
             Assert.Equal("SOTO", Sql("SELECT materno FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0).ToString.Trim)
             Assert.True(CBool(Sql("SELECT seguridad FROM tbl00001tk WHERE clave = @p0", "USRE").Rows(0)(0)))
             grid.CurrentCell = renglon("USRE")
-            Llama(frm, "dgvUsusarios_Click", frm, EventArgs.Empty)
+            Llama(frm, "dgvUsuarios_Click", frm, EventArgs.Empty)
             Dim si = Comun.ContestaSi(avisos)
             Llama(frm, "ToolStripButton1_Click", frm, EventArgs.Empty)
             si.Stop()

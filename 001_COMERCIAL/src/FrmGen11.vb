@@ -94,7 +94,7 @@ Public Class FrmGen11
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles btnCodProd.Click
+    Private Sub btnCodProd_Click(sender As System.Object, e As System.EventArgs) Handles btnCodProd.Click
         Call iclsLlenaControl.Mensaje(LblInfo, PictureBox2)
         Call buscaProd()
     End Sub
@@ -277,7 +277,7 @@ Public Class FrmGen11
         Return RawData
 
     End Function
-    Private Sub tstSalir_Click(sender As System.Object, e As System.EventArgs) Handles tsbSalir.Click
+    Private Sub tsbSalir_Click(sender As System.Object, e As System.EventArgs) Handles tsbSalir.Click
         Me.Dispose()
         Me.Close()
     End Sub

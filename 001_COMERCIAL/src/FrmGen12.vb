@@ -3,7 +3,7 @@ Public Class FrmGen12
     Dim ICLSConfiguraControl As New CLSConfiguraControl
     Dim iRegistroAdminPaq As New RegistroAdminPaq
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Aceptar.Click
+    Private Sub Aceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Aceptar.Click
         Me.Close()
     End Sub
 

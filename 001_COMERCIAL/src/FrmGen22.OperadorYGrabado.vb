@@ -105,7 +105,7 @@ Partial Public Class FrmGen22
 
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbGrabar.Click
+    Private Sub tsbGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbGrabar.Click
         Try
             If dgvAsignacion.RowCount > 0 Then
                 ToolStripButton3.Enabled = True

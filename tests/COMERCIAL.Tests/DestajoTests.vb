@@ -179,8 +179,8 @@ Public Class DestajoTests
                             Assert.Equal(2, CType(Campo(frm, "dgvAsignacion"), DataGridView).Rows.Count)
                             Assert.Equal(186.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' (10 + 5.5) x 12
                             Dim comida As String = CType(Campo(frm, "txtMinComida"), TextBox).Text
-                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
-                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)   ' otra vez: actualiza los guardados
+                            Llama(frm, "tsbGrabar_Click", frm, EventArgs.Empty)
+                            Llama(frm, "tsbGrabar_Click", frm, EventArgs.Empty)   ' otra vez: actualiza los guardados
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                             ' El F3 del folio vuelve a abrir la captura (antes: cod_barra ambigua).
                             Using EligeEnBusqueda(CType(Campo(frm, "txtFolio"), TextBox).Text, avisos)
@@ -195,7 +195,7 @@ Public Class DestajoTests
                             CType(Campo(frm, "txtMinJornadas"), TextBox).Text = "525.5"
                             codigo.Text = "853011"
                             Llama(frm, "txtCodPrin_KeyPress", codigo, New KeyPressEventArgs(ChrW(13)))
-                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                            Llama(frm, "tsbGrabar_Click", frm, EventArgs.Empty)
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                             Dim dt As DataTable = Sql("SELECT cupones, idoperador, cost_act, minu_act, jornamin FROM tblcapturaoper WHERE cupones IN (9241, 9242, 85301) ORDER BY cupones")
                             Assert.Equal({9241, 9242, 85301}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("cupones"))).ToArray())
@@ -228,7 +228,7 @@ Public Class DestajoTests
                             avisos.Clear()
                             codigo.Text = "924103"   ' el cupón C.I.: 1 x min_ci 17
                             Llama(frm, "txtCodPrin_KeyPress", codigo, New KeyPressEventArgs(ChrW(13)))
-                            Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                            Llama(frm, "tsbGrabar_Click", frm, EventArgs.Empty)
                             Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
                             Assert.Equal({"C.I.", "17"}, {2, 10}.Select(Function(c) CStr(rejilla(c, rejilla.Rows.Count - 1).Value).Trim).ToArray())
                             Assert.Equal(107.0, CDbl(CType(Campo(frm, "txtTotalMin"), TextBox).Text))   ' 90 + 17

@@ -35,7 +35,7 @@ Public Class FrmGen24
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardarSemanas.Click
+    Private Sub btnGuardarSemanas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardarSemanas.Click
         Dim iRespuesta As Integer
         iRespuesta = MessageBox.Show("Esta información ya no podrá ser modificada", "¡Importante!", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         If iRespuesta = vbNo Then

@@ -63,7 +63,7 @@ Partial Public Class FrmGen29
         End Try
     End Sub
 
-    Private Sub btnInicio_Click(sender As System.Object, e As System.EventArgs) Handles btnOrdIni.Click
+    Private Sub btnOrdIni_Click(sender As System.Object, e As System.EventArgs) Handles btnOrdIni.Click
         Call catOrden("inicio")
     End Sub
 

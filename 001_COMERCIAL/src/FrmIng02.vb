@@ -109,13 +109,13 @@ Public Class FrmIng02
         End Try
 
     End Sub
-    Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstNuevo.Click
+    Private Sub tstNuevo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstNuevo.Click
         TxtClave.Enabled = True
         iclsLlenaControl.limpiarControl(Me, True)
         operacion = "alta"
         TxtClave.Focus()
     End Sub
-    Private Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstAgregar.Click
+    Private Sub tstAgregar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstAgregar.Click
         Try
             If operacion = "alta" Then
                 If TxtClave.Text.Trim > "" Then
@@ -144,7 +144,7 @@ Public Class FrmIng02
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub ToolStripButton7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbBaja.Click
+    Private Sub tsbBaja_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbBaja.Click
         baja()
     End Sub
     Private Sub TxtClave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtClave.KeyPress
@@ -153,7 +153,7 @@ Public Class FrmIng02
     Private Sub TxtNombre_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtNombre.KeyPress
         iclsLlenaControl.Letras(e, TxtNombre, 100)
     End Sub
-    Private Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstSalir.Click
+    Private Sub tstSalir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstSalir.Click
         Close()
     End Sub
     Private Sub tstElimina_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstElimina.Click

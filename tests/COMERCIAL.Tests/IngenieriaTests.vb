@@ -160,10 +160,10 @@ Public Class IngenieriaTests
         Dim avisos As New List(Of String)
         Using CierraAvisos(avisos)
             frm.Show()
-            Llama(frm, "ToolStripButton4_Click", frm, EventArgs.Empty)
+            Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
             Escribe(frm, "TxtClave", "MAQ-T1")
             Escribe(frm, "TxtNombre", "INYECTORA PRUEBA")
-            Llama(frm, "ToolStripButton6_Click", frm, EventArgs.Empty)
+            Llama(frm, "tstAgregar_Click", frm, EventArgs.Empty)
         End Using
         frm.Hide()
         Dim dt As DataTable = Sql("SELECT nombre, estado FROM maquinas WHERE clave = @p0", "MAQ-T1")
@@ -1081,7 +1081,7 @@ Public Class IngenieriaTests
         Using ContestaSi(avisos)
             frm.Show()
             rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "MAQ-9622").Cells(0)
-            Llama(frm, "ToolStripButton7_Click", frm, EventArgs.Empty)
+            Llama(frm, "tsbBaja_Click", frm, EventArgs.Empty)
             elegida = rejilla.CurrentRow.Cells(0).Value.ToString.Trim
             Llama(frm, "tstElimina_Click", frm, EventArgs.Empty)
         End Using
@@ -1113,7 +1113,7 @@ Public Class IngenieriaTests
             frm.Show()
             For Each clave As String In {"MAQ-9624", "MAQ-9626"}
                 rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = clave).Cells(0)
-                If clave = "MAQ-9624" Then Llama(frm, "ToolStripButton7_Click", frm, EventArgs.Empty)
+                If clave = "MAQ-9624" Then Llama(frm, "tsbBaja_Click", frm, EventArgs.Empty)
                 Llama(frm, "tstElimina_Click", frm, EventArgs.Empty)
             Next
         End Using

@@ -37,7 +37,7 @@ Public Class FrmIng17
 	''' Rebuilds both grids from the characteristics whose Cestatus is 1, in their listed order, and
 	''' starts with one empty row.
 	''' </summary>
-	Private Sub Button4_Click(sender As Object, e As EventArgs) Handles btnCarac.Click
+	Private Sub btnCarac_Click(sender As Object, e As EventArgs) Handles btnCarac.Click
 		Try
 			iPosIni = -1
 			DgvValores.Rows.Clear()
@@ -384,7 +384,7 @@ Public Class FrmIng17
 		End If
 	End Sub
 
-	Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnModelo.Click
+	Private Sub BtnModelo_Click(sender As Object, e As EventArgs) Handles BtnModelo.Click
 		producto()
 	End Sub
 	Private Sub producto()

@@ -3,7 +3,7 @@ Imports System.Globalization
 Partial Public Class FrmPln02
     Inherits Form
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles tstGrafico.Click
+    Private Sub tstGrafico_Click(sender As Object, e As EventArgs) Handles tstGrafico.Click
         Try
             If grdPartidas.RowCount = 0 Then
                 MessageBox.Show("Seleccione un producto por favor", "Atención", MessageBoxButtons.OK)

@@ -121,7 +121,7 @@ Partial Public Class FrmRptDsj03
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub btnConcep_Click(sender As Object, e As EventArgs) Handles btnOper1.Click
+    Private Sub btnOper1_Click(sender As Object, e As EventArgs) Handles btnOper1.Click
         Try
             OdbConnection.GCampo1 = "distinct codoper"
             OdbConnection.GCampo2 = "nomoper"
@@ -141,7 +141,7 @@ Partial Public Class FrmRptDsj03
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnProc1.Click
+    Private Sub btnProc1_Click(sender As Object, e As EventArgs) Handles btnProc1.Click
         Try
             Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("clave codigo,nombre descripcion,id_pross identificador", "procesos", "order by id_pross", 0).Tables(0)
             iclsConfiguraControl.BuscaF3(txtCodProc1, 25, 1, dtProv)
@@ -156,7 +156,7 @@ Partial Public Class FrmRptDsj03
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnProc2.Click
+    Private Sub btnProc2_Click(sender As Object, e As EventArgs) Handles btnProc2.Click
         Try
             Dim dtProv As DataTable = iCLSdevuelveDts.DevuelveDTS("clave codigo,nombre descripcion,id_pross identificador", "procesos", "order by id_pross", 0).Tables(0)
             iclsConfiguraControl.BuscaF3(txtCodProc2, 12, 26, dtProv)

@@ -733,7 +733,7 @@ Public Class DestajoTests
                 CType(Campo(frm, "CheckBox1"), CheckBox).Checked = True
                 CType(Campo(frm, "chkDetalle"), CheckBox).Checked = False
                 Using EligeEnBusqueda("9849", avisos)
-                    Llama(frm, "btnConcep_Click", frm, EventArgs.Empty)
+                    Llama(frm, "btnOper1_Click", frm, EventArgs.Empty)
                 End Using
                 Using EligeEnBusqueda("9850", avisos)
                     Llama(frm, "btnOper2_Click", frm, EventArgs.Empty)
@@ -743,7 +743,7 @@ Public Class DestajoTests
                 Assert.DoesNotContain(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Libro*.xlsx").Where(Function(f) Not antes.Contains(f)), Function(f) New ClosedXML.Excel.XLWorkbook(f).Worksheet(1).Search("MINUTOS").Any())
                 avisos.Clear()
                 Using EligeEnBusqueda("9853", avisos)
-                    Llama(frm, "btnConcep_Click", frm, EventArgs.Empty)
+                    Llama(frm, "btnOper1_Click", frm, EventArgs.Empty)
                 End Using
                 Using EligeEnBusqueda("9853", avisos)
                     Llama(frm, "btnOper2_Click", frm, EventArgs.Empty)

@@ -434,7 +434,7 @@ Public Class ReportesTests
                 frm.Show()
                 CType(Campo(frm, "CheckBox1"), CheckBox).Checked = True
                 Using EligeEnBusqueda("9571", avisos)
-                    Llama(frm, "btnConcep_Click", frm, EventArgs.Empty)
+                    Llama(frm, "btnOper1_Click", frm, EventArgs.Empty)
                 End Using
                 Using EligeEnBusqueda("9572", avisos)
                     Llama(frm, "btnOper2_Click", frm, EventArgs.Empty)

@@ -350,7 +350,7 @@ Public Class FrmUti01
         MyBase.Dispose()
     End Sub
 
-    Private Sub CmdF3M_Click(sender As Object, e As EventArgs) Handles btnInicio.Click
+    Private Sub btnInicio_Click(sender As Object, e As EventArgs) Handles btnInicio.Click
         catOrden("inicio")
     End Sub
     ''' <summary>
@@ -419,7 +419,7 @@ Public Class FrmUti01
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnFin.Click
+    Private Sub btnFin_Click(sender As Object, e As EventArgs) Handles btnFin.Click
         catOrden("fin")
     End Sub
     Private Sub txtOrdFin_KeyUp(sender As Object, e As KeyEventArgs) Handles txtOrdFin.KeyUp

@@ -629,7 +629,7 @@ Public Class ConfiguracionTests
             frm.Show()
             CType(Campo(frm, "txtOrdInicio"), TextBox).Text = ""   ' la carga propone la primera y la última orden
             CType(Campo(frm, "txtOrdFin"), TextBox).Text = ""
-            For Each paso In {({"9701", "CmdF3M_Click"}), ({"9703", "Button1_Click"}), ({"9701", "CmdF3M_Click"})}
+            For Each paso In {({"9701", "btnInicio_Click"}), ({"9703", "btnFin_Click"}), ({"9701", "btnInicio_Click"})}
                 Using EligeEnBusqueda(paso(0), avisos)
                     Llama(frm, paso(1), frm, EventArgs.Empty)
                 End Using

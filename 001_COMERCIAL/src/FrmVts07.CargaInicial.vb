@@ -150,7 +150,7 @@ Partial Public Class FrmVts07
 
 
     'tool strip ( para salir de este formulario)
-    Private Sub tstSalir_Click(sender As Object, e As EventArgs) Handles tsbSalir.Click
+    Private Sub tsbSalir_Click(sender As Object, e As EventArgs) Handles tsbSalir.Click
         Me.BackgroundWorker1.Dispose()
         MyBase.Dispose()
         Me.Close()

@@ -215,7 +215,7 @@ Partial Public Class FrmVts08
         EstadoGrp(1)
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAceptarRef.Click
+    Private Sub tsbAceptarRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAceptarRef.Click
         ' picRef is shown again only when idCliente equals 0.
         If idCliente = 0 Then picRef.Visible = True
         pnlRef.Visible = False

@@ -103,7 +103,7 @@ Partial Public Class FrmVts08
         pnlArchivos.Visible = False
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnConcep.Click
+    Private Sub btnConcep_Click(sender As Object, e As EventArgs) Handles btnConcep.Click
 
         Try
             Dim Cconceptos As String

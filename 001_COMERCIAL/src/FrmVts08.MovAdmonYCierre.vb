@@ -15,7 +15,7 @@ Partial Public Class FrmVts08
 
     End Sub
 
-    Private Sub ToolStripButton14_Click(sender As Object, e As EventArgs) Handles tsbCancelaMov.Click
+    Private Sub tsbCancelaMov_Click(sender As Object, e As EventArgs) Handles tsbCancelaMov.Click
         pnlMovAdmon.Visible = False
         EstadoGrp(True)
     End Sub

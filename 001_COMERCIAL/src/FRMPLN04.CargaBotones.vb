@@ -9,7 +9,7 @@ Partial Public Class FRMPLN04
 
 #Region "PROCEDIMIENTOS"
 
-    Private Sub Agrupar_pedidos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FRMPLN04_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.ICLSConfiguraControl.InicializaForm(Me, "Pedidos Agrupados")
 
         txtFolio.Text = iCLSDocumento.getSiguienteFolio("2")
@@ -44,7 +44,7 @@ Partial Public Class FRMPLN04
         Me.BW.RunWorkerAsync()
     End Sub
 
-    Private Sub Agrupar_pedidos_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+    Private Sub FRMPLN04_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         Me.BW.Dispose()
         If Not Disposing Then MyBase.Dispose()
     End Sub

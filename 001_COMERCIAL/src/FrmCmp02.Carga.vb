@@ -2,11 +2,11 @@ Imports Librerias.ClasesCompartidas
 Partial Public Class FrmCmp02
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRM_MRP_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmCmp02_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         If Not Disposing Then Me.Dispose()
     End Sub
 
-    Private Sub FRM_MRP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmCmp02_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ICLSConfiguraControl.InicializaForm(Me, "Liberación de MRP")
 

@@ -20,7 +20,7 @@ Public Class FrmGen07
     If Not Disposing Then MyBase.Dispose()
   End Sub
 
-  Private Sub FrmUsuarios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+  Private Sub FrmGen07_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     Try
 
       habilitarControl(False)

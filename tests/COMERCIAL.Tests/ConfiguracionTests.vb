@@ -230,7 +230,7 @@ Public Class ConfiguracionTests
         Dim t = CierraAvisos(avisos)
         Dim frm As New FrmGen07
         Try
-            Llama(frm, "FrmUsuarios_Load", frm, EventArgs.Empty)
+            Llama(frm, "FrmGen07_Load", frm, EventArgs.Empty)
             Dim grid = CType(Campo(frm, "dgvUsuarios"), DataGridView)
             Dim renglon = Function(clave As String) grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("cClave2").Value).Trim = clave).Cells(0)
             grid.CurrentCell = renglon("USRD")

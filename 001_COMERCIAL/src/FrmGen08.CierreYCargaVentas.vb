@@ -10,7 +10,7 @@ Partial Public Class FrmGen08
     ''' state and the quotation indicator from tblconfiguraciontk and tblconceptostk, then disposes
     ''' the workers and the form itself.
     ''' </summary>
-    Private Sub FRMConfigura_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmGen08_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
 
         Dim ILicenciaE As Boolean
 

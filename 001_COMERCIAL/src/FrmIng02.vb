@@ -10,7 +10,7 @@ Public Class FrmIng02
     Private Sub FrmIng02_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         If Not Disposing Then MyBase.Dispose()
     End Sub
-    Private Sub FrmMaquinas_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmIng02_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Try
             iclsConfiguraControl.InicializaForm(Me, "Centros de trabajo")

@@ -13,7 +13,7 @@ Public Class FrmIng03
         If Not Disposing Then MyBase.Dispose()
     End Sub
 
-    Private Sub FrmMoldes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmIng03_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dt As New DataTable
 
 

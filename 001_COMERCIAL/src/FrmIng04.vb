@@ -21,7 +21,7 @@ Public Class FrmIng04
     ''' The combos and the center grid are filled before llenar. If any step throws, the message is
     ''' shown and the remaining steps are not run.
     ''' </summary>
-    Private Sub FrmGrupos_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmIng04_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ICLSConfiguraControl.InicializaForm(Me, "Grupos")
         Me.BackColor = System.Drawing.SystemColors.Control
 

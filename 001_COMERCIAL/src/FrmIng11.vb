@@ -7,7 +7,7 @@ Public Class FrmIng11
     Private Sub FrmIng11_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         If Not Disposing Then MyBase.Dispose()
     End Sub
-    Private Sub FrmProceso_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmIng11_Load(sender As Object, e As EventArgs) Handles Me.Load
         ICLSLlenaControl.Mensaje(LblInfo, PictureBox2, "", 5)
 
         ICLSConfiguraControl.InicializaForm(Me, "Procesos")

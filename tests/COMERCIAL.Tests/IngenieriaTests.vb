@@ -177,7 +177,7 @@ Public Class IngenieriaTests
         AbreEmpresaDemo()
         Sql("DELETE FROM procesos WHERE clave = @p0", "PRT")
         Dim frm As New FrmIng11
-        Llama(frm, "FrmProceso_Load", frm, EventArgs.Empty)
+        Llama(frm, "FrmIng11_Load", frm, EventArgs.Empty)
         Llama(frm, "ToolStripButton2_Click", frm, EventArgs.Empty)
         Escribe(frm, "txtClave", "PRT")
         Escribe(frm, "txtDescrip", "PROCESO PRUEBA")

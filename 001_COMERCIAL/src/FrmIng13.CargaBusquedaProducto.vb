@@ -2,11 +2,11 @@ Imports System.ComponentModel
 Partial Public Class FrmIng13
     Inherits Form
 
-    Private Sub FRMING11_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmIng13_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         If Not Disposing Then Call Dispose()
     End Sub
 
-    Private Sub FRMPLN011_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmIng13_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ICLSConfiguraControl.InicializaForm(Me, "Simulador de lista de materiales")
         ' CDbl throws if this configuration value is not numeric. When it equals 2, the update
         ' button follows ACT_ACCESS; any other value makes it follow ACT_PO10.

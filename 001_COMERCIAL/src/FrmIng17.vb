@@ -15,11 +15,11 @@ Public Class FrmIng17
 	''' </summary>
 	Dim ColumHeader(,) As Integer
 
-	Private Sub FrmAltaProd_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+	Private Sub FrmIng17_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
 		If Not Disposing Then MyBase.Dispose()
 	End Sub
 
-	Private Sub FrmAltaProd_Load(sender As Object, e As EventArgs) Handles Me.Load
+	Private Sub FrmIng17_Load(sender As Object, e As EventArgs) Handles Me.Load
 		ICLSLlenacontrol.Mensaje(LblInfo, PictureBox2, "", 1)
 		IClsConfiguraControl.InicializaForm(Me, "Catálogo de Características")
 		Me.BackColor = SystemColors.Control

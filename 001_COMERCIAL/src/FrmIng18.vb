@@ -16,7 +16,7 @@ Public Class FrmIng18
     Private dttMoldeProductos As DataTable = New DataTable
     Private ltProductos As List(Of Integer) = New List(Of Integer)
     Private ltDeletedProductos As List(Of Integer) = New List(Of Integer)
-    Private Sub FrmMoldeProducto_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmIng18_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ICLSConfiguraControl.InicializaForm(Me, "Relación de productos con la operacion integradora")
         ICLSLlenaControl.Mensaje(lblMensajes, picMensajes, "", 3)
 

@@ -31,7 +31,7 @@ Public Class FrmIng20
         BackgroundWorker1.RunWorkerAsync()
     End Sub
 
-    Private Sub FrmIng2_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmIng20_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         BackgroundWorker1.Dispose()
         If Not Disposing Then MyBase.Dispose()

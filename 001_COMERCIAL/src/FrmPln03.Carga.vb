@@ -10,7 +10,7 @@ Partial Public Class FrmPln03
         If Not Disposing Then MyBase.Dispose()
     End Sub
 
-    Private Sub FrmMapa_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmPln03_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim IdTurno As String
         Dim dtProceso As DataTable
         Dim row As DataRow

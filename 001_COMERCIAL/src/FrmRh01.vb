@@ -18,7 +18,7 @@ Public Class FrmRh01
         If Not Disposing Then MyBase.Dispose()
     End Sub
 
-    Private Sub FrmDiasNoLaboral_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmRh01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rutactual = FrmPrincipal.PRutaEmpresa
         If OdbConnection.sTipoSistema = "AdminPAQ" Then
             rutatemp = Mid(rutactual, 1, rutactual.LastIndexOf("\"))

@@ -51,7 +51,7 @@ Partial Public Class FrmVts01
         If Not Me.Disposing Then Me.Dispose()
     End Sub
 
-    Private Sub FrmVts001_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmVts01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With Me
             Try
                 Dim rutaEmpresa As String = FrmPrincipal.PRutaEmpresa

@@ -1,7 +1,7 @@
 Partial Public Class FrmVts05
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRMVTS05_v2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmVts05_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         rutactual = FrmPrincipal.PRutaEmpresa
 
@@ -40,7 +40,7 @@ Partial Public Class FrmVts05
 
     End Sub
 
-    Private Sub FRMVTS05_v2_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmVts05_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         If Not Me.Disposing Then Me.Dispose()
 

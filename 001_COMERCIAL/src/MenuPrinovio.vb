@@ -197,7 +197,7 @@ Public Class MenuPrinovio
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub MenuPrinovio_HandleDestroyedByVal(sender As Object, e As System.EventArgs) Handles MyBase.HandleDestroyed
+    Private Sub MenuPrinovio_HandleDestroyed(sender As Object, e As System.EventArgs) Handles MyBase.HandleDestroyed
         If Not Disposing Then MyBase.Dispose()
     End Sub
 End Class

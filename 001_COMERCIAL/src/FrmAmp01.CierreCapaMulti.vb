@@ -35,7 +35,7 @@ Partial Public Class FrmAmp01
         End If
 
         If bCerrar Then
-            ' A result of 7 is No: the close is cancelled and the form stays open.
+            ' No cancels the close and the form stays open.
             If MsgBox("Deseas salir del módulo sin guardar cambios", vbYesNo) = MsgBoxResult.No Then
                 e.Cancel = 1
             End If

@@ -595,7 +595,7 @@ Public Class FrmAmp04
     End Sub
 
     ''' <summary>
-    ''' Handles CellContentClick despite its name. A second toggle of the same ident removes the
+    ''' A second toggle of the same ident removes the
     ''' entry, so the dictionary holds only net changes. The value stored is the negation of the
     ''' cell value read at this point.
     ''' </summary>

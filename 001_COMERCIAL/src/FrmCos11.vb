@@ -110,7 +110,7 @@ Public Class FrmCos11
     Private Sub tsbGuardar_Click(sender As Object, e As EventArgs) Handles tsbGuardar.Click
         Dim resp As Integer
         Try
-            ' MsgBox returns 6 for Yes; any other answer leaves everything unchanged.
+            ' Any answer other than Yes leaves everything unchanged.
             If MsgBox("¿Deseas eliminar el folio seleccionado?. Si eliges <<SI>> se conservarán los costos de las órdenes de producción involucradas en la colección", vbYesNo) = MsgBoxResult.Yes Then
                 Dim sFolio As String = Val(txtFolio.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Dim sFoliosExistentes As String = ""

@@ -133,7 +133,7 @@ Public Class FrmCos14
                     Exit Sub
                 End If
             ElseIf e.KeyCode = Keys.Delete Then
-                ' 6 is the Yes answer; No or Cancel leaves the grid untouched.
+                ' No or Cancel leaves the grid untouched.
                 If MsgBox("¿Deseas eliminar el registro seleccionado?", MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
                     If DgvGastos.RowCount > 0 Then
                         ' Column 5 holds idasigna, and "0" marks a row with no database record, so

@@ -368,9 +368,6 @@ Public Class FrmEti01
         Me.pnlEtiqueta.Width = Convert.ToInt32(nudAncho.Value)
     End Sub
 
-    ''' <summary>
-    ''' Through its Handles clause this runs on ValueChanged.
-    ''' </summary>
     Private Sub nudAlto_ValueChanged(sender As Object, e As EventArgs) Handles nudAlto.ValueChanged
         Me.pnlEtiqueta.Height = Convert.ToInt32(nudAlto.Value)
     End Sub

@@ -107,9 +107,6 @@ Public Class FrmGen20
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handler is wired to the export button.
-    ''' </summary>
     Private Sub tsbExports_Click(sender As Object, e As EventArgs) Handles tsbExports.Click
         iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "Exportando... Por favor espere.", vbSystemModal)
         Dim hilo = New ClsAutomatizacionOffice

@@ -162,7 +162,7 @@ Partial Public Class FrmGen22
 
     Private Sub dgvAsigna_KeyUp(sender As Object, e As KeyEventArgs) Handles dgvAsigna.KeyUp
         If e.KeyCode = Keys.Delete Then
-            ' Style 36 is Yes/No buttons with a question icon, and 6 is the Yes result.
+            ' Style 36 is Yes/No buttons with a question icon.
             If MsgBox("Deseas eliminar el registro seleccionado", 36, Nothing) = MsgBoxResult.Yes Then
                 dgvAsigna.Rows.RemoveAt(dgvAsigna.CurrentRow.Index)
             End If

@@ -810,7 +810,7 @@ Public Class FrmIng05
         End If
 
         If bGuardar = True Then
-            ' Style 4 shows Yes/No buttons, and a result of 7 is No, which cancels the close.
+            ' Answering No cancels the close.
             If MsgBox("Deseas salir del módulo sin guardar cambios", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 e.Cancel = True
             End If

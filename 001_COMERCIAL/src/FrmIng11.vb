@@ -419,7 +419,7 @@ Public Class FrmIng11
                      txtValInef.Text <> Mid(DgvProceso(2, DgvProceso.CurrentRow.Index).Value, 1, DgvProceso(2, DgvProceso.CurrentRow.Index).Value.ToString.Length - 1) Or _
                      txtmerma.Text <> Mid(DgvProceso(3, DgvProceso.CurrentRow.Index).Value, 1, DgvProceso(3, DgvProceso.CurrentRow.Index).Value.ToString.Length - 1) Or _
                      txtSecuencia.Text <> DgvProceso(5, DgvProceso.CurrentRow.Index).Value Then
-                        ' 7 is the value MsgBox returns for No; answering No cancels the close.
+                        ' Answering No cancels the close.
                         If MsgBox("Deseas salir del módulo sin guardar cambios", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                             e.Cancel = True
                             Exit Sub

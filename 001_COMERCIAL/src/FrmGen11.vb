@@ -334,9 +334,7 @@ Public Class FrmGen11
                 ListView1.Items.Clear()
                 Dim dirInfo As New IO.DirectoryInfo(ruta)
                 Dim temporal As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-                If Directory.Exists(temporal) = 0 Then
-                    Directory.CreateDirectory(temporal)
-                End If
+                Directory.CreateDirectory(temporal)
                 For Each archivoOrigen In dirInfo.GetFiles
                     If archivoOrigen.Name.Contains("-") AndAlso archivoOrigen.Name.Contains("_") Then
                         ' A file named "ABC-1_plano.pdf" matches code "ABC-1", since only the part

@@ -151,9 +151,7 @@ Partial Public Class FrmPln02
                     Dim di As New IO.DirectoryInfo(pruta)
                     'Creacion de la carpeta temporal
                     Dim sTemp As String = IO.Path.Combine(IO.Path.GetTempPath(), "Temporal_" & Guid.NewGuid().ToString("N"))
-                    If System.IO.Directory.Exists(sTemp) = False Then
-                        System.IO.Directory.CreateDirectory(sTemp)
-                    End If
+                    System.IO.Directory.CreateDirectory(sTemp)
 
                     For Each archivo As IO.FileInfo In di.GetFiles()
                         If archivo.Name.Contains("-") Then

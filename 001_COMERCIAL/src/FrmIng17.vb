@@ -751,10 +751,6 @@ Public Class FrmIng17
 
 					' A characteristic link is queued only when AltaProd returns 0. The new
 					' product's id is then read back by the code just created.
-					If CodigoPRODUCTO <> 0 Then
-						Call MensajeError(CodigoPRODUCTO)
-						hayError = True
-					End If
 					If CodigoPRODUCTO = 0 Then
 						Dim caracteristicas As New ClsEnt_CaractValor
 						caracteristicas.cidmodel01_caractvalor =
@@ -767,6 +763,9 @@ Public Class FrmIng17
 						productoModelo.Add(caracteristicas)
 						DgvValores.Item(DgvValores.ColumnCount - 1, i).Value = "1"
 
+					Else
+						Call MensajeError(CodigoPRODUCTO)
+						hayError = True
 					End If
 				End If
 

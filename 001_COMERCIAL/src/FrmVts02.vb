@@ -38,28 +38,23 @@ Public Class FrmVts02
 
     Private Sub LlenarMiGrid()
         Dim dtsEncabezado As New DataSet
-        Try
-            ' Both branches must return the same column aliases, because the grid columns bind by
-            ' DataPropertyName and the completed handler hides columns by name. For example, orden
-            ' 15, folio "A", tipodoc "PED" and seriedoc "X" give cfolioProd "15A->PED_X"; without
-            ' a series the result is "15A->PED".
-            If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                dtsEncabezado = ICLSDevuelveDts.DevuelveDTS("distinct ciddocum01, M8.cfolio, IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as cfolioProd, crazonso01, ctotalun01, cunidade01, Seg.tipodoc, Seg.serie",
-                                                            "mgw10008 M8 INNER JOIN seguimiento Seg ON M8.cfolio = Seg.cfolio and M8.CSERIEDO01 = Seg.SERIE inner join planea_produccion pp on Seg.cfolio = pp.orden and Seg.SERIE = pp.SERIEDOC and Seg.tipodoc = pp.tipodoc",
-                                                             "WHERE M8.cidconce01 = 2 AND M8.ccancelado = 0 AND M8.cunidade01 > 0 AND Seg.estado != 5 and pp.cancel_vir = .F.", 0)
+        ' Both branches must return the same column aliases, because the grid columns bind by
+        ' DataPropertyName and the completed handler hides columns by name. For example, orden
+        ' 15, folio "A", tipodoc "PED" and seriedoc "X" give cfolioProd "15A->PED_X"; without
+        ' a series the result is "15A->PED".
+        If OdbConnection.sTipoSistema = "AdminPAQ" Then
+            dtsEncabezado = ICLSDevuelveDts.DevuelveDTS("distinct ciddocum01, M8.cfolio, IIF(pp.seriedoc='',RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)),RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc))) as cfolioProd, crazonso01, ctotalun01, cunidade01, Seg.tipodoc, Seg.serie",
+                                                        "mgw10008 M8 INNER JOIN seguimiento Seg ON M8.cfolio = Seg.cfolio and M8.CSERIEDO01 = Seg.SERIE inner join planea_produccion pp on Seg.cfolio = pp.orden and Seg.SERIE = pp.SERIEDOC and Seg.tipodoc = pp.tipodoc",
+                                                         "WHERE M8.cidconce01 = 2 AND M8.ccancelado = 0 AND M8.cunidade01 > 0 AND Seg.estado != 5 and pp.cancel_vir = .F.", 0)
 
-            Else
-                dtsEncabezado = ICLSDevuelveDts.DevuelveDTS("distinct CIDDOCUMENTO as ciddocum01, M8.cfolio, CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END cfolioProd,CRAZONSOCIAL as crazonso01,CTOTALUNIDADES as ctotalun01,CUNIDADESPENDIENTES as cunidade01, Seg.tipodoc, Seg.serie",
-                                                            "admDocumentos M8 INNER JOIN seguimiento Seg ON M8.cfolio = Seg.cfolio and M8.CSERIEDOCUMENTO = Seg.SERIE inner join planea_produccion pp on Seg.cfolio = pp.orden and Seg.SERIE = pp.SERIEDOC and Seg.tipodoc = pp.tipodoc",
-                                                             "WHERE M8.CIDCONCEPTODOCUMENTO = 2 AND M8.ccancelado = 0 AND M8.CUNIDADESPENDIENTES > 0 AND Seg.estado != 5 and pp.cancel_vir = 0", 0)
-            End If
-            ' This runs on the worker thread, so only the binding source is set here. The grid is
-            ' bound in RunWorkerCompleted on the UI thread.
-            bsDatos.DataSource = dtsEncabezado.Tables(0)
-        Catch ex As Exception
-            ' The error is reported by RunWorkerCompleted on the UI thread.
-            Throw
-        End Try
+        Else
+            dtsEncabezado = ICLSDevuelveDts.DevuelveDTS("distinct CIDDOCUMENTO as ciddocum01, M8.cfolio, CASE WHEN (pp.seriedoc='' or pp.seriedoc IS NULL) THEN RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc)) ELSE RTRIM(LTRIM(STR(pp.orden)+pp.folio))+'->'+RTRIM(LTRIM(pp.tipodoc))+'_'+RTRIM(LTRIM(pp.seriedoc)) END cfolioProd,CRAZONSOCIAL as crazonso01,CTOTALUNIDADES as ctotalun01,CUNIDADESPENDIENTES as cunidade01, Seg.tipodoc, Seg.serie",
+                                                        "admDocumentos M8 INNER JOIN seguimiento Seg ON M8.cfolio = Seg.cfolio and M8.CSERIEDOCUMENTO = Seg.SERIE inner join planea_produccion pp on Seg.cfolio = pp.orden and Seg.SERIE = pp.SERIEDOC and Seg.tipodoc = pp.tipodoc",
+                                                         "WHERE M8.CIDCONCEPTODOCUMENTO = 2 AND M8.ccancelado = 0 AND M8.CUNIDADESPENDIENTES > 0 AND Seg.estado != 5 and pp.cancel_vir = 0", 0)
+        End If
+        ' This runs on the worker thread, so only the binding source is set here. The grid is
+        ' bound in RunWorkerCompleted on the UI thread.
+        bsDatos.DataSource = dtsEncabezado.Tables(0)
     End Sub
 
     Private Sub CerrarPedido()

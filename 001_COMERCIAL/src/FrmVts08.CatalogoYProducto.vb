@@ -56,15 +56,15 @@ Partial Public Class FrmVts08
         Dim moneda As String
         If sTipoSistema = "AdminPAQ" Then
             dtN = IClsDevuelveDts.DevuelveDTS("Cnombrel01,Cidmoned02,Cnombrel02,Cidmoned03,Cnombrel03,Cidmoned04,Cnombrel04,Cidmoned05,Cnombrel05,Cidmoned06,Cnombrel06,Cidmoned07,Cnombrel07,Cidmoned08,Cnombrel08,Cidmoned09,Cnombrel09,Cidmoned10,Cnombrel10,Cidmoned11", "Mgw10000", "").Tables(0)
-            dtP = IClsDevuelveDts.DevuelveDTS("Cprecio1,Cprecio2,Cprecio3,Cprecio4,Cprecio5,Cprecio6,Cprecio7,Cprecio8,Cprecio9,Cprecio10", "Mgw10005", "WHERE Ccodigop01='" & Convert.ToString(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentCell.RowIndex).Value).Replace("'", "''") & "'").Tables(0)
+            dtP = IClsDevuelveDts.DevuelveDTS("Cprecio1,Cprecio2,Cprecio3,Cprecio4,Cprecio5,Cprecio6,Cprecio7,Cprecio8,Cprecio9,Cprecio10", "Mgw10005", "WHERE Ccodigop01='" & TextoSql(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentCell.RowIndex).Value) & "'").Tables(0)
             moneda = IClsDevuelveDts.DevuelveValor("Cidmoneda", "Mgw10034", "WHERE Cnombrem01='" & CmbMoneda.SelectedItem.ToString.Trim & "'", "S")
         ElseIf sTipoSistema = "LORLEREL I COMERCIAL" Then
             dtN = IClsDevuelveDts.DevuelveDTS("CNOMBRELISTA1,CIDMONEDALISTA1,CNOMBRELISTA2,CIDMONEDALISTA2,CNOMBRELISTA3,CIDMONEDALISTA3,CNOMBRELISTA4,CIDMONEDALISTA4,CNOMBRELISTA5,CIDMONEDALISTA5,CNOMBRELISTA6,CIDMONEDALISTA6,CNOMBRELISTA7,CIDMONEDALISTA7,CNOMBRELISTA8,CIDMONEDALISTA8,CNOMBRELISTA9,CIDMONEDALISTA9,CNOMBRELISTA10,CIDMONEDALISTA10", "admParametros", "").Tables(0)
-            dtP = IClsDevuelveDts.DevuelveDTS("CPRECIO1,CPRECIO2,CPRECIO3,CPRECIO4,CPRECIO5,CPRECIO6,CPRECIO7,CPRECIO8,CPRECIO9,CPRECIO10", "admProductos", "WHERE CCODIGOPRODUCTO='" & Convert.ToString(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentCell.RowIndex).Value).Replace("'", "''") & "'").Tables(0)
+            dtP = IClsDevuelveDts.DevuelveDTS("CPRECIO1,CPRECIO2,CPRECIO3,CPRECIO4,CPRECIO5,CPRECIO6,CPRECIO7,CPRECIO8,CPRECIO9,CPRECIO10", "admProductos", "WHERE CCODIGOPRODUCTO='" & TextoSql(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentCell.RowIndex).Value) & "'").Tables(0)
             moneda = IClsDevuelveDts.DevuelveValor("CIDMONEDA", "admMonedas", "WHERE CNOMBREMONEDA='" & CmbMoneda.SelectedItem.ToString.Trim & "'", "S")
         Else
             dtN = IClsDevuelveDts.DevuelveDTS("*", "orgPriceList", "").Tables(0)
-            dtP = IClsDevuelveDts.DevuelveDTS("ppl.Price", "orgProductPriceList ppl inner join orgProduct p on ppl.ProductID = p.ProductID", "WHERE p.ProductKey='" & Convert.ToString(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentCell.RowIndex).Value).Replace("'", "''") & "'").Tables(0)
+            dtP = IClsDevuelveDts.DevuelveDTS("ppl.Price", "orgProductPriceList ppl inner join orgProduct p on ppl.ProductID = p.ProductID", "WHERE p.ProductKey='" & TextoSql(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentCell.RowIndex).Value) & "'").Tables(0)
             moneda = IClsDevuelveDts.DevuelveValor("CurrencyID", "engRefCurrency", "WHERE Currency='" & CmbMoneda.SelectedItem.ToString.Trim & "'", "S")
         End If
 
@@ -77,10 +77,11 @@ Partial Public Class FrmVts08
                 For i = 1 To 10
 
                     If moneda <> CStr(dtN(0)(y)) Then
+                        Dim tc As Double = tipoCambio()
                         If moneda = 1 Then
-                            precio = FormatNumber(CDbl(dtP(0)(i - 1)) * tipoCambio(), decPrecio, )
-                        ElseIf tipoCambio() <> 0 Then
-                            precio = FormatNumber(CDbl(dtP(0)(i - 1)) / tipoCambio(), decPrecio, )
+                            precio = FormatNumber(CDbl(dtP(0)(i - 1)) * tc, decPrecio, )
+                        ElseIf tc <> 0 Then
+                            precio = FormatNumber(CDbl(dtP(0)(i - 1)) / tc, decPrecio, )
                         Else
                             precio = 0
                         End If
@@ -124,9 +125,9 @@ Partial Public Class FrmVts08
             Dim idProd As Integer
 
             If sTipoSistema = "AdminPAQ" Then
-                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARA01", "Mgw10005", "WHERE Ccodigop01='" & Convert.ToString(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'", "S")
+                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARA01", "Mgw10005", "WHERE Ccodigop01='" & TextoSql(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value) & "'", "S")
             ElseIf sTipoSistema = "LORLEREL I COMERCIAL" Then
-                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARACTERISTICAS", "admProductos", "WHERE CCODIGOPRODUCTO='" & Convert.ToString(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'", "S").Trim
+                cbarras = IClsDevuelveDts.DevuelveValor("CBANCARACTERISTICAS", "admProductos", "WHERE CCODIGOPRODUCTO='" & TextoSql(DgvPedidos(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value) & "'", "S").Trim
             Else
                 cbarras = 0
             End If
@@ -143,7 +144,7 @@ Partial Public Class FrmVts08
                 Frmvts09.Label1.Text = DgvPedidos(Ci, DgvPedidos.CurrentRow.Index).Value
 
                 If buscarLista(DgvPedidos(Clave.Index, DgvPedidos.CurrentRow.Index).Value) > 0 <> True Then
-                    llenarLista(IClsDevuelveDts.DevuelveValor(IIf(sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(sTipoSistema = "AdminPAQ", "mgw10005", "admproductos"), IIf(sTipoSistema = "AdminPAQ", "where ccodigop01='" & Convert.ToString(DgvPedidos(Codigo.Index, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'", "where ccodigoproducto='" & Convert.ToString(DgvPedidos(Codigo.Index, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'"), "I"), DgvPedidos(Cdesc.Index, DgvPedidos.CurrentRow.Index).Value)
+                    llenarLista(IClsDevuelveDts.DevuelveValor(IIf(sTipoSistema = "AdminPAQ", "cidprodu01", "cidproducto"), IIf(sTipoSistema = "AdminPAQ", "mgw10005", "admproductos"), IIf(sTipoSistema = "AdminPAQ", "where ccodigop01='" & TextoSql(DgvPedidos(Codigo.Index, DgvPedidos.CurrentRow.Index).Value) & "'", "where ccodigoproducto='" & TextoSql(DgvPedidos(Codigo.Index, DgvPedidos.CurrentRow.Index).Value) & "'"), "I"), DgvPedidos(Cdesc.Index, DgvPedidos.CurrentRow.Index).Value)
                 End If
                 Frmvts09.lblElimina.Visible = False
 
@@ -159,11 +160,11 @@ Partial Public Class FrmVts08
             idProd = IClsDevuelveDts.DevuelveValor(IIf(sTipoSistema = "AdminPAQ", "clistapr01", "CLISTAPRECIOCLIENTE"), IIf(sTipoSistema = "AdminPAQ", "mgw10002", "admClientes"), "where " & IIf(sTipoSistema = "AdminPAQ", "ccodigoc01='", "CCODIGOCLIENTE='") & TxtCodigo.Text.Replace("'", "''") & "'", "I")
 
             If sTipoSistema = "AdminPAQ" Then
-                dt = IClsDevuelveDts.DevuelveDTS("M5.Ccodigop01,M5.Cnombrep01,M26.Cnombreu01,M5.cprecio" & idProd & ",M5.Cidprodu01", "mgw10005 as M5 INNER JOIN Mgw10026 as M26 ON M5.Cidunida01=M26.Cidunidad", "WHERE Ccodigop01='" & Convert.ToString(DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'").Tables(0)
+                dt = IClsDevuelveDts.DevuelveDTS("M5.Ccodigop01,M5.Cnombrep01,M26.Cnombreu01,M5.cprecio" & idProd & ",M5.Cidprodu01", "mgw10005 as M5 INNER JOIN Mgw10026 as M26 ON M5.Cidunida01=M26.Cidunidad", "WHERE Ccodigop01='" & TextoSql(DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value) & "'").Tables(0)
             ElseIf sTipoSistema = "LORLEREL I COMERCIAL" Then
-                dt = IClsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M26.CNOMBREUNIDAD,M5.cprecio" & idProd & ",M5.CIDPRODUCTO", "admProductos as M5 INNER JOIN admUnidadesMedidaPeso as M26 ON M5.CIDUNIDADBASE=M26.CIDUNIDAD", "WHERE CCODIGOPRODUCTO='" & Convert.ToString(DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'").Tables(0)
+                dt = IClsDevuelveDts.DevuelveDTS("M5.CCODIGOPRODUCTO,M5.CNOMBREPRODUCTO,M26.CNOMBREUNIDAD,M5.cprecio" & idProd & ",M5.CIDPRODUCTO", "admProductos as M5 INNER JOIN admUnidadesMedidaPeso as M26 ON M5.CIDUNIDADBASE=M26.CIDUNIDAD", "WHERE CCODIGOPRODUCTO='" & TextoSql(DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value) & "'").Tables(0)
             Else
-                dt = IClsDevuelveDts.DevuelveDTS("ProductKey,ProductName,Unit,PriceList,ProductID ", "orgProduct", "WHERE ProductKey='" & Convert.ToString(DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value).Replace("'", "''") & "'").Tables(0)
+                dt = IClsDevuelveDts.DevuelveDTS("ProductKey,ProductName,Unit,PriceList,ProductID ", "orgProduct", "WHERE ProductKey='" & TextoSql(DgvPedidos(0, DgvPedidos.CurrentRow.Index).Value) & "'").Tables(0)
             End If
 
             obtenDatosRestantes(dt, renglon, cbarras)

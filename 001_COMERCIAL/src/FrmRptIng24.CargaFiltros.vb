@@ -159,7 +159,6 @@ Partial Class FrmRptIng24
                 ' least one order was found.
                 cmbFolioInicio.SelectedIndex = 0
             Else
-                ' 64 is the Information icon style for MsgBox.
                 MsgBox("No existen Órdenes de producción", MsgBoxStyle.Information)
             End If
         Catch ex As Exception

@@ -106,7 +106,7 @@ Partial Public Class FrmVts08
                         Dim CadenaF2 As String = Nothing
                         For i As Integer = 0 To DgvPedidos.RowCount - 2
                             If DgvPedidos.Item(0, i).Value <> "" Then
-                                Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & Convert.ToString(DgvPedidos.Item(Ccodigo.Index, i).Value).Replace("'", "''") & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1 and padre='0'", "S")
+                                Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & TextoSql(DgvPedidos.Item(Ccodigo.Index, i).Value) & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1 and padre='0'", "S")
 
                                 If NoEstrCte = "NULL" Then
                                     Dim CodProdCte As String = DgvPedidos.Item(Ccodigo.Index, i).Value.ToString.Trim
@@ -163,7 +163,7 @@ Partial Public Class FrmVts08
                         For i As Integer = 0 To DgvPedidos.RowCount - 2
                             If DgvPedidos.Item(0, i).Value <> "" Then
                                 If DgvPedidos.Item(1, i).Value <> "" Then
-                                    Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & Convert.ToString(DgvPedidos.Item(Ccodigo.Index, i).Value).Replace("'", "''") & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1  and padre='0'", "S")
+                                    Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & TextoSql(DgvPedidos.Item(Ccodigo.Index, i).Value) & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1  and padre='0'", "S")
                                     If NoEstrCte <> "NULL" Then 'Envia a Listas de materiales
                                         If IClsDevuelveDts.DevuelveValor("cfolio", "seguimiento", "where cfolio=" & txtFolio.Text & " and tipodoc='P' and SERIE='" & Txtserie.Text & "' and PARTIDA=" & i + 1, "S") = "NULL" Then
                                             seguimientos(19, "0", i + 1)
@@ -220,7 +220,7 @@ Partial Public Class FrmVts08
                             MsgBox(MsgF2, MsgBoxStyle.OkOnly, Nothing)
                         Else
                             If IClsDevuelveDts.DevuelveValor("estado", "seguimiento", "where cfolio=" & txtFolio.Text & " and tipodoc='P'and serie='" & Txtserie.Text & "'", "I") = 1 Then
-                                If MsgBox("El pedido se encuentra en estado Suspendido, deseas enviar a Producir", CInt(4 + 32), Nothing) = MsgBoxResult.Yes Then
+                                If MsgBox("El pedido se encuentra en estado Suspendido, deseas enviar a Producir", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Nothing) = MsgBoxResult.Yes Then
                                     Dim datfechap As Date = dtpFechaPed.Value
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
                                         IClsManttoTablas.operacion("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha=" & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio=" & txtFolio.Text & " and tipodoc='P' and serie='" & Txtserie.Text & "'")

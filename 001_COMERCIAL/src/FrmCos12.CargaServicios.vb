@@ -131,7 +131,6 @@ Partial Public Class FrmCos12
                             End If
                         End If
                     Next
-                    sTipo = "nuevo"
                 Else
 
                     ' Once costs exist, only products that are not yet in tblcostoclasif for their
@@ -163,13 +162,11 @@ Partial Public Class FrmCos12
                             End If
                         End If
                     Next
-                    ' If nothing new is found, the capture panel stays hidden and sTipo is left
-                    ' unchanged.
+                    ' If nothing new is found, the capture panel stays hidden.
                     If dgvMp.RowCount > 0 Then
                         pnlMP.Location = New Point(9, 7)
                         tsMenu.Enabled = True
                         pnlMP.Visible = True
-                        sTipo = "existente"
                     End If
                 End If
                 ' Index Now.Month - 1 maps January to mes(0).

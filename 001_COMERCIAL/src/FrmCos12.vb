@@ -23,7 +23,6 @@ Partial Class FrmCos12
     ''' </summary>
     Dim iNumMes As Integer
     Dim iTotalProges As Integer
-    Dim sTipo As String
     Dim sCampo As String
 
 End Class

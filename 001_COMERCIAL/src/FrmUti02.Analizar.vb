@@ -54,25 +54,25 @@ Partial Public Class FrmUti02
                             Select Case sTablas(i, 0)
                                 Case "procesos"
 
-                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & SqlTexto(dt(j)(1).ToString.Trim) & "','" & SqlTexto(dt(j)(2).ToString.Trim) & "'," &
-                                        dt(j)(3) & ",'" & SqlTexto(dt(j)(4).ToString.Trim) & "'," & dt(j)(5) & "," & dt(j)(6) & ",'" &
-                                        SqlTexto(dt(j)(7).ToString.Trim) & "'," & dt(j)(8) & ",'" & SqlTexto(dt(j)(9).ToString.Trim) & "'," & dt(j)(10) & ")"
+                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & ValidarSQL(dt(j)(1).ToString.Trim) & "','" & ValidarSQL(dt(j)(2).ToString.Trim) & "'," &
+                                        dt(j)(3) & ",'" & ValidarSQL(dt(j)(4).ToString.Trim) & "'," & dt(j)(5) & "," & dt(j)(6) & ",'" &
+                                        ValidarSQL(dt(j)(7).ToString.Trim) & "'," & dt(j)(8) & ",'" & ValidarSQL(dt(j)(9).ToString.Trim) & "'," & dt(j)(10) & ")"
 
                                     iClsManttoTablas.operacion("set identity_insert procesos on " + sQuery + " set identity_insert procesos off")
 
                                 Case "moldes"
-                                    sQuery = sQuery & dt(j)(1).ToString.Trim & ",'" & SqlTexto(dt(j)(2).ToString.Trim) & "','" & SqlTexto(dt(j)(3).ToString.Trim) & "'," &
-                                        dt(j)(4) & ",'" & SqlTexto(dt(j)(5).ToString.Trim) & "'," & dt(j)(6) & "," & dt(j)(7) & ",'" &
-                                        SqlTexto(dt(j)(8).ToString.Trim) & "'," & dt(j)(9) & ",'" & SqlTexto(dt(j)(10).ToString.Trim) & "'," & dt(j)(11) & ")"
+                                    sQuery = sQuery & dt(j)(1).ToString.Trim & ",'" & ValidarSQL(dt(j)(2).ToString.Trim) & "','" & ValidarSQL(dt(j)(3).ToString.Trim) & "'," &
+                                        dt(j)(4) & ",'" & ValidarSQL(dt(j)(5).ToString.Trim) & "'," & dt(j)(6) & "," & dt(j)(7) & ",'" &
+                                        ValidarSQL(dt(j)(8).ToString.Trim) & "'," & dt(j)(9) & ",'" & ValidarSQL(dt(j)(10).ToString.Trim) & "'," & dt(j)(11) & ")"
 
                                     iClsManttoTablas.operacion("set identity_insert moldes on " + sQuery + " set identity_insert moldes off")
                                 Case "maquinas"
-                                    sQuery = sQuery & "'" & SqlTexto(dt(j)(0).ToString.Trim) & "','" & SqlTexto(dt(j)(1).ToString.Trim) & "'," &
+                                    sQuery = sQuery & "'" & ValidarSQL(dt(j)(0).ToString.Trim) & "','" & ValidarSQL(dt(j)(1).ToString.Trim) & "'," &
                                         dt(j)(2) & "," & dt(j)(3) & "," & dt(j)(4) & "," & dt(j)(5) & ")"
 
                                     iClsManttoTablas.operacion(sQuery)
                                 Case "tblturnos"
-                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & SqlTexto(dt(j)(1).ToString.Trim) & "'," &
+                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & ValidarSQL(dt(j)(1).ToString.Trim) & "'," &
                                         dt(j)(2) & "," & dt(j)(3) & "," & dt(j)(4) & "," & dt(j)(5) & "," & dt(j)(6) & "," &
                                         dt(j)(7) & "," & dt(j)(8) & "," & dt(j)(9) & "," & dt(j)(10) & "," & dt(j)(11) & "," &
                                         dt(j)(12) & "," & dt(j)(13) & "," & dt(j)(14) & "," & dt(j)(15) & "," & dt(j)(16) & "," &
@@ -83,7 +83,7 @@ Partial Public Class FrmUti02
                                     iClsManttoTablas.operacion("set identity_insert tblturnos on " + sQuery + " set identity_insert tblturnos off")
 
                                 Case "grupos"
-                                    sQuery = sQuery & dt(j)(1) & "," & dt(j)(2) & ",'" & SqlTexto(dt(j)(3).ToString.Trim) & "','" & SqlTexto(dt(j)(4).ToString.Trim) & "')"
+                                    sQuery = sQuery & dt(j)(1) & "," & dt(j)(2) & ",'" & ValidarSQL(dt(j)(3).ToString.Trim) & "','" & ValidarSQL(dt(j)(4).ToString.Trim) & "')"
                                     iClsManttoTablas.operacion("set identity_insert grupos on " + sQuery + " set identity_insert grupos off")
 
                                 Case "cat_sustitutos"
@@ -91,16 +91,16 @@ Partial Public Class FrmUti02
                                     iClsManttoTablas.operacion(sQuery)
 
                                 Case "UNIDAD_CONVERSION"
-                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ", '" & SqlTexto(dt(j)(2).ToString.Trim) & "', '" & SqlTexto(dt(j)(3).ToString.Trim) & "'" & ", '" &
-                                        SqlTexto(dt(j)(4).ToString.Trim) & "', '" & SqlTexto(dt(j)(5).ToString.Trim) & "', " & dt(j)(6) & ", " & dt(j)(7) & ", " & dt(j)(8) & ")"
+                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ", '" & ValidarSQL(dt(j)(2).ToString.Trim) & "', '" & ValidarSQL(dt(j)(3).ToString.Trim) & "'" & ", '" &
+                                        ValidarSQL(dt(j)(4).ToString.Trim) & "', '" & ValidarSQL(dt(j)(5).ToString.Trim) & "', " & dt(j)(6) & ", " & dt(j)(7) & ", " & dt(j)(8) & ")"
                                     iClsManttoTablas.operacion("set identity_insert UNIDAD_CONVERSION on " + sQuery + " set identity_insert UNIDAD_CONVERSION off")
 
                                 Case "tbloperarios"
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "','" & SqlTexto(dt(j)(2).ToString) & "')"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "','" & ValidarSQL(dt(j)(2).ToString) & "')"
                                     iClsManttoTablas.operacion("set identity_insert tbloperarios on " + sQuery + " set identity_insert tbloperarios off")
 
                                 Case "tblactividades"
-                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & SqlTexto(dt(j)(1).ToString.Trim) & "','" & SqlTexto(dt(j)(2).ToString.Trim) & "'," &
+                                    sQuery = sQuery & dt(j)(0).ToString.Trim & ",'" & ValidarSQL(dt(j)(1).ToString.Trim) & "','" & ValidarSQL(dt(j)(2).ToString.Trim) & "'," &
                                         dt(j)(3) & "," & dt(j)(4) & "," & dt(j)(5) & "," & dt(j)(6) & ")"
 
                                     iClsManttoTablas.operacion("set identity_insert tblactividades on " + sQuery + " set identity_insert tblactividades off")
@@ -113,8 +113,8 @@ Partial Public Class FrmUti02
                                 Case "dias_no_laborales"
                                     Dim newdia As Date
                                     newdia = dt(j)(0).ToString.Trim
-                                    sQuery = sQuery & "'" & newdia.ToString("yyyyMMdd") & "', " & dt(j)(1) & ",'" & SqlTexto(dt(j)(2).ToString.Trim) & "','" &
-                                        SqlTexto(dt(j)(3).ToString.Trim) & "'," & dt(j)(4) & "," & dt(j)(5) & ")"
+                                    sQuery = sQuery & "'" & newdia.ToString("yyyyMMdd") & "', " & dt(j)(1) & ",'" & ValidarSQL(dt(j)(2).ToString.Trim) & "','" &
+                                        ValidarSQL(dt(j)(3).ToString.Trim) & "'," & dt(j)(4) & "," & dt(j)(5) & ")"
                                     iClsManttoTablas.operacion(sQuery)
                                 Case "LISTA_v2"
                                     Dim b1, b2, b3, b4 As Byte
@@ -141,11 +141,11 @@ Partial Public Class FrmUti02
                                     Dim date0 As Date
                                     date0 = dt(j)(3).ToString.Trim
                                     sQuery = sQuery & dt(j)(0).ToString.Trim & "," & dt(j)(1) & "," & dt(j)(2).ToString.Trim & ",'" &
-                                        date0.ToString("yyyyMMdd HH:mm:ss") & "','" & SqlTexto(dt(j)(4).ToString.Trim) & "'," & b1 & ",'" &
-                                        SqlTexto(dt(j)(6).ToString.Trim) & "',NULL," & b2 & "," & b3 & "," & b4 & "," & dt(j)(10).ToString.Trim & ")"
+                                        date0.ToString("yyyyMMdd HH:mm:ss") & "','" & ValidarSQL(dt(j)(4).ToString.Trim) & "'," & b1 & ",'" &
+                                        ValidarSQL(dt(j)(6).ToString.Trim) & "',NULL," & b2 & "," & b3 & "," & b4 & "," & dt(j)(10).ToString.Trim & ")"
                                     iClsManttoTablas.operacion(sQuery)
                                 Case "cat_unidades"
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString.Trim) & "','" & SqlTexto(dt(j)(2).ToString) & "'," & dt(j)(3) & "," & dt(j)(4) & ")"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString.Trim) & "','" & ValidarSQL(dt(j)(2).ToString) & "'," & dt(j)(3) & "," & dt(j)(4) & ")"
                                     iClsManttoTablas.operacion(sQuery)
                                 Case "Estruc_Producto"
                                     Dim tipoEstructura, estatusEstructura As Byte
@@ -159,9 +159,9 @@ Partial Public Class FrmUti02
                                     Else
                                         estatusEstructura = 2
                                     End If
-                                    sQuery = sQuery & "'" & SqlTexto(dt(j)(0).ToString) & "','" & SqlTexto(dt(j)(1).ToString.Trim) & "','" & SqlTexto(dt(j)(2).ToString.Trim) & "'," &
-                                        dt(j)(3) & "," & dt(j)(4) & ",'" & SqlTexto(dt(j)(5).ToString.Trim) & "'," & estatusEstructura & "," & dt(j)(7) & ",'" &
-                                        SqlTexto(dt(j)(8).ToString.ToString) & "'," & dt(j)(9) & "," & dt(j)(10) & ",'" & SqlTexto(dt(j)(11).ToString.Trim) & "'," &
+                                    sQuery = sQuery & "'" & ValidarSQL(dt(j)(0).ToString) & "','" & ValidarSQL(dt(j)(1).ToString.Trim) & "','" & ValidarSQL(dt(j)(2).ToString.Trim) & "'," &
+                                        dt(j)(3) & "," & dt(j)(4) & ",'" & ValidarSQL(dt(j)(5).ToString.Trim) & "'," & estatusEstructura & "," & dt(j)(7) & ",'" &
+                                        ValidarSQL(dt(j)(8).ToString.ToString) & "'," & dt(j)(9) & "," & dt(j)(10) & ",'" & ValidarSQL(dt(j)(11).ToString.Trim) & "'," &
                                         dt(j)(12) & "," & dt(j)(13) & "," & dt(j)(14) & "," & dt(j)(15) & "," & tipoEstructura & ")"
                                     iClsManttoTablas.operacion(sQuery)
                                 Case "tblcostosetks"
@@ -179,7 +179,7 @@ Partial Public Class FrmUti02
                                     Else
                                         solicitador = 0
                                     End If
-                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & SqlTexto(dt(j)(2).ToString) & "'" & "," & dt(j)(3) & "," & dt(j)(4) & "," &
+                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & ValidarSQL(dt(j)(2).ToString) & "'" & "," & dt(j)(3) & "," & dt(j)(4) & "," &
                                         dt(j)(5) & "," & solicitador & "," & dt(j)(6) & "," & dt(j)(7) & "," & estatus & ")"
                                     iClsManttoTablas.operacion(sQuery)
                                 Case "sustitucionmulti"
@@ -197,30 +197,30 @@ Partial Public Class FrmUti02
                                     Else
                                         catego = 2
                                     End If
-                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & "," & dt(j)(2) & "," & dt(j)(3) & ",'" & SqlTexto(dt(j)(4).ToString) & "'," &
+                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & "," & dt(j)(2) & "," & dt(j)(3) & ",'" & ValidarSQL(dt(j)(4).ToString) & "'," &
                                         catego & "," & dt(j)(5) & "," & tipo & ")"
                                     iClsManttoTablas.operacion("set identity_insert subproducto on " + sQuery + " set identity_insert subproducto off")
                                 Case "tblConceptos_Improductivos"
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "','" & SqlTexto(dt(j)(2).ToString) & "'," & dt(j)(3) & ")"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "','" & ValidarSQL(dt(j)(2).ToString) & "'," & dt(j)(3) & ")"
                                     iClsManttoTablas.operacion("set identity_insert tblConceptos_Improductivos on " + sQuery + " set identity_insert tblConceptos_Improductivos off")
                                 Case "tblDepartamentos"
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "','" & SqlTexto(dt(j)(2).ToString) & "','" & SqlTexto(dt(j)(3).ToString) & "')"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "','" & ValidarSQL(dt(j)(2).ToString) & "','" & ValidarSQL(dt(j)(3).ToString) & "')"
                                     iClsManttoTablas.operacion("set identity_insert tblDepartamentos on " + sQuery + " set identity_insert tblDepartamentos off")
                                 Case "tblfactorServ"
                                     sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & "," & dt(j)(2) & "," & dt(j)(3) & ")"
                                     iClsManttoTablas.operacion("set identity_insert tblfactorServ on " + sQuery + " set identity_insert tblfactorServ off")
                                 Case "tblFormulas"
-                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & SqlTexto(dt(j)(2).ToString) & "')"
+                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & ValidarSQL(dt(j)(2).ToString) & "')"
                                     iClsManttoTablas.operacion("set identity_insert tblFormulas on " + sQuery + " set identity_insert tblFormulas off")
                                 Case "tblgextras"
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "','" & SqlTexto(dt(j)(2).ToString) & "'," & dt(j)(3) & ",'" & SqlTexto(dt(j)(4).ToString) & "','" &
-                                        SqlTexto(dt(j)(5).ToString) & "','" & SqlTexto(dt(j)(6).ToString) & "')"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "','" & ValidarSQL(dt(j)(2).ToString) & "'," & dt(j)(3) & ",'" & ValidarSQL(dt(j)(4).ToString) & "','" &
+                                        ValidarSQL(dt(j)(5).ToString) & "','" & ValidarSQL(dt(j)(6).ToString) & "')"
                                     iClsManttoTablas.operacion("set identity_insert tblgextras on " + sQuery + " set identity_insert tblgextras off")
                                 Case "tblEtiqueta"
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "','" & SqlTexto(dt(j)(2).ToString) & "','" & SqlTexto(dt(j)(3).ToString) & "','" & SqlTexto(dt(j)(4).ToString) & "','" &
-                                        SqlTexto(dt(j)(5).ToString) & "','" & SqlTexto(dt(j)(6).ToString) & "','" & SqlTexto(dt(j)(7).ToString) & "','" & SqlTexto(dt(j)(8).ToString) & "','" & SqlTexto(dt(j)(9).ToString) & "','" &
-                                        SqlTexto(dt(j)(10).ToString) & "','" & SqlTexto(dt(j)(11).ToString) & "'," & dt(j)(12) & "," & dt(j)(13) & "," & dt(j)(14) & ",'" &
-                                        SqlTexto(dt(j)(15).ToString) & "','" & SqlTexto(dt(j)(16).ToString) & "')"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "','" & ValidarSQL(dt(j)(2).ToString) & "','" & ValidarSQL(dt(j)(3).ToString) & "','" & ValidarSQL(dt(j)(4).ToString) & "','" &
+                                        ValidarSQL(dt(j)(5).ToString) & "','" & ValidarSQL(dt(j)(6).ToString) & "','" & ValidarSQL(dt(j)(7).ToString) & "','" & ValidarSQL(dt(j)(8).ToString) & "','" & ValidarSQL(dt(j)(9).ToString) & "','" &
+                                        ValidarSQL(dt(j)(10).ToString) & "','" & ValidarSQL(dt(j)(11).ToString) & "'," & dt(j)(12) & "," & dt(j)(13) & "," & dt(j)(14) & ",'" &
+                                        ValidarSQL(dt(j)(15).ToString) & "','" & ValidarSQL(dt(j)(16).ToString) & "')"
                                     iClsManttoTablas.operacion("set identity_insert tblEtiqueta on " + sQuery + " set identity_insert tblEtiqueta off")
                                 Case "tblcalendario"
                                     Dim add As Byte
@@ -243,12 +243,12 @@ Partial Public Class FrmUti02
                                     Else
                                         ing = 0
                                     End If
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "','" & SqlTexto(dt(j)(2).ToString) & "','" & SqlTexto(dt(j)(3).ToString) & "','" & SqlTexto(dt(j)(4).ToString) & "'," &
-                                        dt(j)(5) & "," & ing1 & "," & dt(j)(6) & ",'" & SqlTexto(dt(j)(7).ToString) & "','" & SqlTexto(dt(j)(8).ToString) & "','" & SqlTexto(dt(j)(9).ToString) & "'," &
-                                        dt(j)(10) & "," & ing & ",'" & SqlTexto(dt(j)(11).ToString) & "'," & dt(j)(12) & ")"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "','" & ValidarSQL(dt(j)(2).ToString) & "','" & ValidarSQL(dt(j)(3).ToString) & "','" & ValidarSQL(dt(j)(4).ToString) & "'," &
+                                        dt(j)(5) & "," & ing1 & "," & dt(j)(6) & ",'" & ValidarSQL(dt(j)(7).ToString) & "','" & ValidarSQL(dt(j)(8).ToString) & "','" & ValidarSQL(dt(j)(9).ToString) & "'," &
+                                        dt(j)(10) & "," & ing & ",'" & ValidarSQL(dt(j)(11).ToString) & "'," & dt(j)(12) & ")"
                                     iClsManttoTablas.operacion("set identity_insert tbl00001tk on " + sQuery + " set identity_insert tbl00001tk off")
                                 Case "tblaccesostks"
-                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & SqlTexto(dt(j)(2).ToString) & "'," & dt(j)(3) & "," & dt(j)(4) & ")"
+                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & ValidarSQL(dt(j)(2).ToString) & "'," & dt(j)(3) & "," & dt(j)(4) & ")"
                                     iClsManttoTablas.operacion("set identity_insert tblaccesostks on " + sQuery + " set identity_insert tblaccesostks off")
                                 Case "tksmenu"
                                     Dim boleanmenu As Byte
@@ -257,8 +257,8 @@ Partial Public Class FrmUti02
                                     Else
                                         boleanmenu = 0
                                     End If
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "'," & dt(j)(2) & ",'" & SqlTexto(dt(j)(3).ToString) & "','" & SqlTexto(dt(j)(4).ToString) & "','" &
-                                        SqlTexto(dt(j)(5).ToString) & "','" & SqlTexto(dt(j)(6).ToString) & "','" & SqlTexto(dt(j)(7).ToString) & "'," & boleanmenu & ")"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "'," & dt(j)(2) & ",'" & ValidarSQL(dt(j)(3).ToString) & "','" & ValidarSQL(dt(j)(4).ToString) & "','" &
+                                        ValidarSQL(dt(j)(5).ToString) & "','" & ValidarSQL(dt(j)(6).ToString) & "','" & ValidarSQL(dt(j)(7).ToString) & "'," & boleanmenu & ")"
                                     iClsManttoTablas.operacion(sQuery)
 
                                 Case "tblconfiguraciontk"
@@ -268,7 +268,7 @@ Partial Public Class FrmUti02
                                     Else
                                         boleantbl = 0
                                     End If
-                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & SqlTexto(dt(j)(2).ToString) & "'," & boleantbl & "," & dt(j)(3) & ")"
+                                    sQuery = sQuery & dt(j)(0) & "," & dt(j)(1) & ",'" & ValidarSQL(dt(j)(2).ToString) & "'," & boleantbl & "," & dt(j)(3) & ")"
                                     iClsManttoTablas.operacion(sQuery)
 
                                 Case "tblconceptostk"
@@ -278,7 +278,7 @@ Partial Public Class FrmUti02
                                     Else
                                         boleanconcepto = 0
                                     End If
-                                    sQuery = sQuery & dt(j)(0) & ",'" & SqlTexto(dt(j)(1).ToString) & "','" & SqlTexto(dt(j)(2).ToString) & "','" & SqlTexto(dt(j)(3).ToString) & "'," & dt(j)(4) & "," & boleanconcepto & ")"
+                                    sQuery = sQuery & dt(j)(0) & ",'" & ValidarSQL(dt(j)(1).ToString) & "','" & ValidarSQL(dt(j)(2).ToString) & "','" & ValidarSQL(dt(j)(3).ToString) & "'," & dt(j)(4) & "," & boleanconcepto & ")"
                                     iClsManttoTablas.operacion(sQuery)
 
                             End Select
@@ -312,8 +312,5 @@ Partial Public Class FrmUti02
 
     End Sub
 
-    Private Function SqlTexto(ByVal sValor As String) As String
-        Return sValor.Replace("'", "''")
-    End Function
 
 End Class

@@ -1,7 +1,5 @@
 Partial Public Class FrmCos10
 
-    ''' <summary>Tipo de mensaje de error de Mensaje.</summary>
-    Private Const MENSAJE_ERROR As Short = 2
     ''' <summary>Estatus de DevuelveDTS en la rama FoxPro (BASEMPA) y en la SQL (BASEMSQL).</summary>
     Private Const BASEMPA As Byte = 0
     Private Const BASEMSQL As Byte = 0

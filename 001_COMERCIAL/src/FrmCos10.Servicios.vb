@@ -132,7 +132,7 @@ Partial Public Class FrmCos10
                 Else
                     ' With no open orders the menu is re-enabled, but the document and proration
                     ' groups stay disabled.
-                    Call iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "No existen Órdenes de producciones abiertas", MENSAJE_ERROR)
+                    Call iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "No existen Órdenes de producciones abiertas", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                     Me.LblInfo.Focus()
                     Me.PnlRango.Visible = False
                     Me.pnlMenu.Enabled = True
@@ -142,7 +142,7 @@ Partial Public Class FrmCos10
                 End If
             Else
 
-                Call iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "No ha seleccionado ningún servicio para su distribución", MENSAJE_ERROR)
+                Call iCLSLlenaControl.Mensaje(LblInfo, PicMsg, "No ha seleccionado ningún servicio para su distribución", CLSLlenaControl.TipoMensaje.MENSAJE_ERROR)
                 Me.LblInfo.Focus()
             End If
         Catch ex As Exception

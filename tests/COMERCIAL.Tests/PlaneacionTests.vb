@@ -84,11 +84,11 @@ Public Class PlaneacionTests
             frm.cboTiempoMuerto = New ComboBox With {.BindingContext = New BindingContext, .ValueMember = "ident",
                 .DataSource = Sql("SELECT descrip, ident FROM tblconceptostk WHERE ident=9583 AND ctipodoc=72")}
             frm.txtTiempoME = New TextBox With {.Text = "1.5"}
-            GetType(FrmPln02).GetProperty("txtTotalTME", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(frm, New TextBox)
+            frm.txtTotalTME = New TextBox
             Llama(frm, "tstGuardar_Click", Nothing, EventArgs.Empty)
             Dim lista As DataTable = CType(frm.dgvTiemposMuertos.DataSource, DataTable)
             Assert.Equal(1.5D, CDec(lista.Rows.Cast(Of DataRow).Single()("Horas")))
-            Assert.Equal("1.50", CType(Campo(frm, "txtTotalTME"), TextBox).Text)
+            Assert.Equal("1.50", frm.txtTotalTME.Text)
         Finally
             BorraTiempos()
         End Try

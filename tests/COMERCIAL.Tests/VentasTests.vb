@@ -213,7 +213,7 @@ Public Class VentasTests
                 frm.Show()
                 Espera(Function() Not CType(Campo(frm, "BackgroundWorker1"), ComponentModel.BackgroundWorker).IsBusy)
                 Pausa(1)
-                GetType(FrmGen05).GetField("idDocPed", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, 2)
+                Asigna(frm, "idDocPed", 2)
                 CType(Campo(frm, "txtCodPed"), TextBox).Text = "2"
                 CType(Campo(frm, "rdoFVentas"), RadioButton).Checked = True
                 Llama(frm, "BuscarXArea")

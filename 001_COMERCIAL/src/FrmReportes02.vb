@@ -87,7 +87,9 @@ Public Class FrmReportes02
     Public Sub setIEnumerable(ByVal nombreDt As String, ByVal dt As DataTable)
     End Sub
     Public Sub setParametros(ByVal nombreParam As String, ByVal valorParam As String)
-        ReportViewer3.LocalReport.SetParameters(New ReportParameter(nombreParam, valorParam))
+        listaParametros.RemoveAll(Function(p) p.Name = nombreParam)
+        listaParametros.Add(New ReportParameter(nombreParam, valorParam))
+        ReportViewer3.LocalReport.SetParameters(listaParametros)
 
     End Sub
 

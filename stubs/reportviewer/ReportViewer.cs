@@ -89,11 +89,6 @@ namespace Microsoft.Reporting.WinForms
             }
         }
 
-        public void SetParameters(ReportParameter parameter)
-        {
-            SetParameters(new[] { parameter });
-        }
-
         public RenderingExtension[] ListRenderingExtensions()
         {
             return (RenderingExtension[])extensiones.Clone();

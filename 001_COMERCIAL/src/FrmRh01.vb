@@ -104,7 +104,7 @@ Public Class FrmRh01
     Private Sub CargarTurnos()
         Try
             Dim CmaquinaT As String = ""
-            CmaquinaT = Trim(ICLSDevuelveDts.DevuelveValor("idturno", "grupos", "WHERE maquina = '" & Trim(txtCodigoM.Text) & "'", "S"))
+            CmaquinaT = Trim(ClsFuncionesTK.ConsultaParametros("SELECT idturno FROM grupos WHERE maquina = @p0", Trim(txtCodigoM.Text)).AsEnumerable().Select(Function(f) f(0).ToString).FirstOrDefault())
 
             If CmaquinaT = "NULL" Or CmaquinaT = "" Then
                 Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Este Centro de Tabajo no tiene Ciclos de Producción asignados", CNT_TRES)
@@ -134,7 +134,7 @@ Public Class FrmRh01
             If BbanderaF3 = BANDERA_DOWN Then
                 If txtCodigoM.Text <> "" Then
                     Dim CmaquinaT As String = ""
-                    CmaquinaT = Trim(ICLSDevuelveDts.DevuelveValor("nombre", "maquinas", "WHERE clave='" & txtCodigoM.Text & "' AND estado=0", "S"))
+                    CmaquinaT = Trim(ClsFuncionesTK.ConsultaParametros("SELECT nombre FROM maquinas WHERE clave=@p0 AND estado=0", txtCodigoM.Text).AsEnumerable().Select(Function(f) f(0).ToString).FirstOrDefault())
 
                     If CmaquinaT = "NULL" Or CmaquinaT = "" Then
                         Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Registro no encontrado", CNT_CINCO_Y_MEDIO)
@@ -258,9 +258,9 @@ Public Class FrmRh01
                 Else
                     Dim BanDia As String
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        BanDia = Me.ICLSDevuelveDts.DevuelveBand("*", "dias_no_laborales", "WHERE fecha = {^" & fecha.ToString("yyyy/MM/dd") & "} AND turno = " & (cmbTurnos.SelectedIndex + CNT_UNO) & " AND maquina = '" & txtCodigoM.Text & "'")
+                        BanDia = If(ClsFuncionesTK.ConsultaParametros("SELECT * FROM dias_no_laborales WHERE fecha = {^" & fecha.ToString("yyyy/MM/dd") & "} AND turno = " & (cmbTurnos.SelectedIndex + CNT_UNO) & " AND maquina = @p0", txtCodigoM.Text).Rows.Count > 0, VERDADERO, FALSO)
                     Else
-                        BanDia = Me.ICLSDevuelveDts.DevuelveBand("*", "dias_no_laborales", "WHERE fecha = '" & fecha.ToString("yyyyMMdd") & "' AND turno = " & (cmbTurnos.SelectedIndex + CNT_UNO) & " AND maquina = '" & txtCodigoM.Text & "'")
+                        BanDia = If(ClsFuncionesTK.ConsultaParametros("SELECT * FROM dias_no_laborales WHERE fecha = '" & fecha.ToString("yyyyMMdd") & "' AND turno = " & (cmbTurnos.SelectedIndex + CNT_UNO) & " AND maquina = @p0", txtCodigoM.Text).Rows.Count > 0, VERDADERO, FALSO)
                     End If
 
                     If BanDia = CNT_UNO Then
@@ -284,9 +284,9 @@ Public Class FrmRh01
     Private Sub GuardarDatos(ByVal concepto As String, ByVal turno As Short, ByVal fecha As Date, ByVal clvMaquina As String, ByVal idtblConcepto As Short, ByVal idtblTurno As Short)
         Try
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                ICLSManttoTablas.operacion("INSERT INTO dias_no_laborales VALUES ({^" & fecha.ToString("yyyy/MM/dd") & "}, " & turno & ", '" & concepto & "', '" & clvMaquina & "', " & idtblConcepto & ", " & idtblTurno & ")")
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO dias_no_laborales VALUES ({^" & fecha.ToString("yyyy/MM/dd") & "}, " & turno & ", @p0, @p1, " & idtblConcepto & ", " & idtblTurno & ")", concepto, clvMaquina)
             Else
-                ICLSManttoTablas.operacion("INSERT INTO dias_no_laborales VALUES ('" & fecha.ToString("yyyyMMdd") & "', " & turno & ", '" & concepto & "', '" & clvMaquina & "', " & idtblConcepto & ", " & idtblTurno & ")")
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO dias_no_laborales VALUES ('" & fecha.ToString("yyyyMMdd") & "', " & turno & ", @p0, @p1, " & idtblConcepto & ", " & idtblTurno & ")", concepto, clvMaquina)
             End If
 
         Catch ex As Exception
@@ -329,9 +329,9 @@ Public Class FrmRh01
 
                         Else
                             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                ICLSManttoTablas.operacion("DELETE FROM dias_no_laborales WHERE fecha = {^" & nfec.ToString("yyyy/MM/dd") & "} AND turno = " & nturn & " AND maquina = '" & nmaq & "'")
+                                ClsFuncionesTK.ConsultaParametros("DELETE FROM dias_no_laborales WHERE fecha = {^" & nfec.ToString("yyyy/MM/dd") & "} AND turno = " & nturn & " AND maquina = @p0", nmaq)
                             Else
-                                ICLSManttoTablas.operacion("DELETE FROM dias_no_laborales WHERE fecha = '" & nfec.ToString("yyyyMMdd") & "' AND turno = " & nturn & " AND maquina = '" & nmaq & "'")
+                                ClsFuncionesTK.ConsultaParametros("DELETE FROM dias_no_laborales WHERE fecha = '" & nfec.ToString("yyyyMMdd") & "' AND turno = " & nturn & " AND maquina = @p0", nmaq)
                             End If
                         End If
                         Me.BackgroundWorker1.RunWorkerAsync()

@@ -567,6 +567,53 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' FrmRh01 con una clave de máquina con apóstrofo (MQ'9903) y un concepto con apóstrofo: la clave escrita trae nombre
+    ' y ciclos, Guardar dos veces deja un día, y Eliminar lo quita.
+    <Fact>
+    Public Sub DiaNoLaboralDeMaquinaConApostrofoSeGuardaYSeElimina()
+        AbreEmpresaDemo()
+        SiembraMaquinas()
+        Sql("INSERT INTO tblconceptostk(ident, descrip, ctipodoc) VALUES (9903, 'PARO D''OBRA', 80)")
+        Sql("INSERT INTO maquinas(clave, nombre, estado) VALUES (@p0, 'PRENSA O''HARA', 0)", "MQ'9903")
+        Sql("INSERT INTO grupos(idturno, proceso, maquina) VALUES (9901, '', @p0)", "MQ'9903")
+        Dim avisos As New List(Of String)
+        Dim dt As DataTable = Nothing
+        Try
+            EnCulturaMx(Sub() EnLaOpcion(Of FrmRh01)("M80006", avisos,
+                Sub(frm)
+                    EsperaCarga(frm)
+                    For vez As Integer = 1 To 2   ' la segunda: "El registro ya existe"
+                        Llama(frm, "tstNuevo_Click", frm, EventArgs.Empty)
+                        EligeConcepto(frm, 9903)
+                        CType(Campo(frm, "txtCodigoM"), TextBox).Text = "MQ'9903"
+                        Llama(frm, "txtCodigoM_LostFocus", frm, EventArgs.Empty)
+                        Assert.Equal("PRENSA O'HARA", CType(Campo(frm, "txtNombreM"), TextBox).Text)
+                        CType(Campo(frm, "cmbTurnos"), ComboBox).SelectedIndex = 1
+                        CType(Campo(frm, "dtpDiaNoLaboral"), DateTimePicker).Value = New Date(2031, 3, 5)
+                        Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                        EsperaCarga(frm)
+                    Next
+                    dt = Sql("SELECT turno, concepto FROM dias_no_laborales WHERE maquina = @p0", "MQ'9903")
+                    Dim dias = CType(Campo(frm, "dgvDiasNoLab"), DataGridView)
+                    dias.CurrentCell = dias.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nmaquina").Value).Trim = "MQ'9903").Cells("nfecha")
+                    Dim si = Comun.ContestaSi(avisos)
+                    Llama(frm, "tstEliminar_Click", frm, EventArgs.Empty)
+                    si.Stop()
+                    EsperaCarga(frm)
+                End Sub))
+            Assert.Equal({"¿Desea eliminar este día no laboral?"}, avisos.ToArray())
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal({"2", "PARO D'OBRA"}, {dt.Rows(0)("turno").ToString, dt.Rows(0)("concepto").ToString})
+            Assert.Equal(0, Sql("SELECT fecha FROM dias_no_laborales WHERE maquina = @p0", "MQ'9903").Rows.Count)
+        Finally
+            Sql("DELETE FROM dias_no_laborales WHERE maquina = @p0", "MQ'9903")
+            Sql("DELETE FROM grupos WHERE maquina = @p0", "MQ'9903")
+            Sql("DELETE FROM maquinas WHERE clave = @p0", "MQ'9903")
+            Sql("DELETE FROM tblconceptostk WHERE ctipodoc = 80 AND ident = 9903")
+            BorraMaquinas()
+        End Try
+    End Sub
+
     ' Saldo cero (FrmGen23) desde el menú: con una clave equivocada o sin "Sí" a la confirmación no borra nada; con la
     ' clave del usuario y "Sí" vacía las tablas de la empresa abierta y lo avisa. Corre sobre una empresa propia
     ' (adSaldoCero, con las tablas que el programa crea al abrirla) para no vaciar la empresa demo de las demás pruebas.

@@ -93,7 +93,7 @@ Public Class FrmIng11
                                 ' The key must not exist yet. On a duplicate the fields are kept
                                 ' and only the message is shown.
                                 If ICLSdevuelveDts.DevuelveBand("clave", "procesos", "WHERE clave='" & SqlTexto(txtClave.Text) & "'") = False Then
-                                    IClsManttoTablas.operacion("INSERT INTO procesos(clave,Nombre,V_inef,Merma,Cost_mo,Cost_gi,Ccosto,Tipo_proc,Gop, Secuencia)values('" & SqlTexto(txtClave.Text) & "','" & SqlTexto(txtDescrip.Text) & "'," & sTimeProceso & "," & sMerma & ",0,0,0,0," & sGen & "," & txtSecuencia.Text & ")")
+                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO procesos(clave,Nombre,V_inef,Merma,Cost_mo,Cost_gi,Ccosto,Tipo_proc,Gop, Secuencia)values(@p0,@p1,@p2,@p3,0,0,0,0,@p4,@p5)", txtClave.Text, txtDescrip.Text, sTimeProceso, sMerma, sGen, CInt(txtSecuencia.Text))
                                     ' The same configuration flag decides on delete which table
                                     ' blocks removal.
                                     If CBool(ICLSdevuelveDts.DevuelveValor("validar", "tblconfiguraciontk", "WHERE ident=44 AND ctipodoc=102", "B").Trim) = True Then
@@ -110,7 +110,7 @@ Public Class FrmIng11
                             Else
                                 ' The key box is disabled in edit mode, so clave here is the
                                 ' loaded row's key.
-                                IClsManttoTablas.operacion("UPDATE procesos SET Nombre='" & SqlTexto(txtDescrip.Text) & "',V_inef=" & sTimeProceso & ",Merma=" & sMerma & ",Gop=" & sGen & ",Secuencia=" & txtSecuencia.Text & " WHERE Clave='" & SqlTexto(txtClave.Text) & "'")
+                                ClsFuncionesTK.ConsultaParametros("UPDATE procesos SET Nombre=@p0,V_inef=@p1,Merma=@p2,Gop=@p3,Secuencia=@p4 WHERE Clave=@p5", txtDescrip.Text, sTimeProceso, sMerma, sGen, CInt(txtSecuencia.Text), txtClave.Text)
                             End If
                             'fin del procesoinsertar
                             llenar()

@@ -512,6 +512,7 @@ Public Class FrmIng23
             Next
 
             Dim sc = New MSScriptControl.ScriptControl()
+            sc.UseSafeSubset = True
             sc.Language = "VBScript"
 
             'Validamos que exista un Round

@@ -1,7 +1,8 @@
 // Stand-in for the COM MSScriptControl.ScriptControl (VBScript engine). 001 (FrmIng23, FrmPln06,
 // FrmVts08) sets Language = "VBScript" and calls Eval on product-structure formulas whose [x]
 // placeholders are already replaced by numbers, so Eval computes VBScript arithmetic:
-// numbers, + - * / \ ^ Mod, unary sign, parentheses and Round/Int/Fix/Abs/Sqr.
+// numbers, + - * / \ ^ Mod, unary sign, parentheses and Round/Int/Fix/Abs/Sqr. UseSafeSubset (set by
+// FrmIng23) is only kept: this evaluator creates no objects at all, so the safe subset always holds.
 using System;
 using System.Globalization;
 
@@ -10,6 +11,8 @@ namespace MSScriptControl
     public class ScriptControl
     {
         public string Language { get; set; }
+
+        public bool UseSafeSubset { get; set; }
 
         public object Eval(string Expression)
         {

@@ -243,7 +243,7 @@ Partial Public Class FrmVts01
         depto = Trim(IClsDevuelveDts.DevuelveValor("Depto", "tblconceptostk", "WHERE Ident=20 AND ctipodoc=10", "S"))
 
         If sTipoSistema <> "AdminPAQ" Then
-            Dim existe As Boolean = IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE tipodoc='P' AND cfolio = " & TxtNoPedido.Text)
+            Dim existe As Boolean = ClsFuncionesTK.ConsultaParametros("SELECT cfolio FROM seguimiento WHERE tipodoc='P' AND cfolio = @p0", CDec(TxtNoPedido.Text)).Rows.Count > 0
             Dim valores As Object() = {CDec(TxtNoPedido.Text), idEdo, Trim(depto), If(ChkEtiqueta.Checked, 1, 0), If(ChkReetiqueta.Checked, 1, 0), Val(observ), fecha, idDetalle}
             ' One row per line of the order (tipodoc 'P', its series and line), as the other screens keep it.
             Dim partidas As String = " FROM admMovimientos M INNER JOIN admDocumentos D ON D.CIDDOCUMENTO=M.CIDDOCUMENTO WHERE M.CIDDOCUMENTO=@p7"
@@ -253,12 +253,12 @@ Partial Public Class FrmVts01
                 ClsFuncionesTK.ConsultaParametros("UPDATE Seguimiento SET Estado=@p1,depto=@p2,Etiquetas=@p3,agrupa_lot=@p4,Observacio=@p5,Fecha=@p6 WHERE cfolio=@p0 AND tipodoc='P'", valores)
             End If
             ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida) SELECT @p0,@p1,@p2,@p3,@p4,@p5,@p6,'P',D.CSERIEDOCUMENTO,M.CNUMEROMOVIMIENTO" & partidas, valores)
-        ElseIf IClsDevuelveDts.DevuelveBand("cfolio", "seguimiento", "WHERE cfolio = " & TxtNoPedido.Text) = False Then
-            IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
-            IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
+        ElseIf ClsFuncionesTK.ConsultaParametros("SELECT cfolio FROM seguimiento WHERE cfolio = @p0", CDec(TxtNoPedido.Text)).Rows.Count = 0 Then
+            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(@p0,@p1,@p2," & etiqueta & "," & reetiqueta & ",@p3,@p4)", CDec(TxtNoPedido.Text), idEdo, Trim(depto), Val(observ), fecha)
+            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(@p0,@p1,@p2," & etiqueta & "," & reetiqueta & ",@p3,@p4)", CDec(TxtNoPedido.Text), idEdo, Trim(depto), Val(observ), fecha)
         Else
-            IClsManttoTablas.operacion("UPDATE Seguimiento SET Estado=" & idEdo & ",depto='" & Trim(depto) & "',Etiquetas=" & etiqueta & ",agrupa_lot=" & reetiqueta & ",Observacio=" & observ & ",Fecha=" & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio = " & TxtNoPedido.Text)
-            IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(" & TxtNoPedido.Text & "," & idEdo & ",'" & Trim(depto) & "'," & etiqueta & "," & reetiqueta & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ")")
+            ClsFuncionesTK.ConsultaParametros("UPDATE Seguimiento SET Estado=@p0,depto=@p1,Etiquetas=" & etiqueta & ",agrupa_lot=" & reetiqueta & ",Observacio=@p2,Fecha=@p3 WHERE cfolio = @p4", idEdo, Trim(depto), Val(observ), fecha, CDec(TxtNoPedido.Text))
+            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha)values(@p0,@p1,@p2," & etiqueta & "," & reetiqueta & ",@p3,@p4)", CDec(TxtNoPedido.Text), idEdo, Trim(depto), Val(observ), fecha)
         End If
 
     End Sub

@@ -28,9 +28,9 @@ Partial Public Class FrmVts01
                     Dim rng02 As Double = CDbl(DgvPedidos.Rows(r).Cells("Surtida").Value) - 2
                     idProducto = IClsDevuelveDts.DevuelveValor("cidprodu01", "Mgw10005", "WHERE ccodigop01 = '" & DgvPedidos.Rows(r).Cells("ID").Value & "'", "S")
 
-                    If IClsDevuelveDts.DevuelveBand("precio_m", "lista", "WHERE cidclien01 =" & TxtCodigo.Text & "AND cidprodu01 =" & idProducto & " AND precio_m BETWEEN " & rng01 & " AND " & rng02) = True Then
+                    If ClsFuncionesTK.ConsultaParametros("SELECT precio_m FROM lista WHERE cidclien01 =@p0 AND cidprodu01 =@p1 AND precio_m BETWEEN @p2 AND @p3", CDec(TxtCodigo.Text), idProducto, rng01, rng02).Rows.Count > 0 Then
 
-                        importe = CDbl(IClsDevuelveDts.DevuelveValor("precio_m", "lista", "WHERE cidclien01 =" & TxtCodigo.Text & "AND cidprodu01 =" & idProducto, "S"))
+                        importe = CDbl(ClsFuncionesTK.ConsultaParametros("SELECT precio_m FROM lista WHERE cidclien01 =@p0 AND cidprodu01 =@p1", CDec(TxtCodigo.Text), idProducto).Rows(0)(0))
 
                         If importe <> CDbl(DgvPedidos.Rows(r).Cells("Enviada").Value) Then
                             bnd = 5

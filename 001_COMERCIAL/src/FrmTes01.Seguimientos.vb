@@ -11,32 +11,30 @@ Partial Public Class FrmTes01
         Dim serie As String = Me.Txtserie.Text
         Dim bnd As Int32
         depto = Trim(IClsDevuelveDts.DevuelveValor("Depto", "tblconceptostk", "WHERE Ident=" & idEdo, "S"))
-        bnd = IClsDevuelveDts.DevuelveBand("cfolio",
-                                           "seguimiento",
-                                           "WHERE cfolio = " & Me.TxtNoPedido.Text &
-                                           " and tipodoc='P' and serie='" & serie & "' and partida=" & partida)
+        bnd = ClsFuncionesTK.ConsultaParametros("SELECT cfolio FROM seguimiento WHERE cfolio = @p0 and tipodoc='P' and serie=@p1 and partida=" & partida,
+                                                Val(Me.TxtNoPedido.Text), serie).Rows.Count
         If bnd = 0 Then
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida,explo)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P','" & serie & "'," & partida & ",0)")
-                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P','" & serie & "'," & partida & ")")
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimiento (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida,explo)values(@p0," & idEdo & ",@p1," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P',@p2," & partida & ",0)", Val(Me.TxtNoPedido.Text), depto, serie)
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida)values(@p0," & idEdo & ",@p1," & observ & ",{^" & IClsLlenaControl.FechaServer() & "},'P',@p2," & partida & ")", Val(Me.TxtNoPedido.Text), depto, serie)
             Else
-                IClsManttoTablas.operacion("INSERT INTO Seguimiento (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida,explo)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P','" & serie & "'," & partida & ",0)")
-                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida)values(" & Me.TxtNoPedido.Text & "," & idEdo & ",'" & depto & "'," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P','" & serie & "'," & partida & ")")
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimiento (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida,explo)values(@p0," & idEdo & ",@p1," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P',@p2," & partida & ",0)", Val(Me.TxtNoPedido.Text), depto, serie)
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Observacio,Fecha,tipodoc,serie,partida)values(@p0," & idEdo & ",@p1," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P',@p2," & partida & ")", Val(Me.TxtNoPedido.Text), depto, serie)
             End If
 
 
         Else
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
 
-                IClsManttoTablas.operacion("UPDATE Seguimiento SET Estado=" & idEdo & ",depto='" & depto & "',Observacio=" & observ & ",Fecha={^" & fh.ToString("yyyy/MM/dd") & "} WHERE cfolio = " & Trim(Me.TxtNoPedido.Text) & " and tipodoc='P' and serie='" & serie & "' and partida=" & partida)
-                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,etiquetas,agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & Trim(Me.TxtNoPedido.Text) & "," & idEdo & ",'" & depto & "',.F.,.F.," & observ & ",{^" & fh.ToString("yyyy/MM/dd") & "},'P','" & serie & "'," & partida & ")")
+                ClsFuncionesTK.ConsultaParametros("UPDATE Seguimiento SET Estado=" & idEdo & ",depto=@p0,Observacio=" & observ & ",Fecha={^" & fh.ToString("yyyy/MM/dd") & "} WHERE cfolio = @p1 and tipodoc='P' and serie=@p2 and partida=" & partida, depto, Val(Trim(Me.TxtNoPedido.Text)), serie)
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,etiquetas,agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(@p0," & idEdo & ",@p1,.F.,.F.," & observ & ",{^" & fh.ToString("yyyy/MM/dd") & "},'P',@p2," & partida & ")", Val(Trim(Me.TxtNoPedido.Text)), depto, serie)
 
             Else
 
-                IClsManttoTablas.operacion("UPDATE Seguimiento SET Estado=" & idEdo & ",depto='" & depto & "',Observacio=" & observ & ",Fecha='" & fh.ToString("yyyyMMdd") & "' WHERE cfolio = " & Trim(Me.TxtNoPedido.Text) & " and tipodoc='P' and serie='" & serie & "' and partida=" & partida)
+                ClsFuncionesTK.ConsultaParametros("UPDATE Seguimiento SET Estado=" & idEdo & ",depto=@p0,Observacio=" & observ & ",Fecha='" & fh.ToString("yyyyMMdd") & "' WHERE cfolio = @p1 and tipodoc='P' and serie=@p2 and partida=" & partida, depto, Val(Trim(Me.TxtNoPedido.Text)), serie)
 
-                IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,etiquetas,agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & Trim(Me.TxtNoPedido.Text) & "," & idEdo & ",'" & depto & "',0,0," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P','" & serie & "'," & partida & ")")
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,etiquetas,agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(@p0," & idEdo & ",@p1,0,0," & observ & ",'" & fh.ToString("yyyyMMdd HH:mm:ss") & "','P',@p2," & partida & ")", Val(Trim(Me.TxtNoPedido.Text)), depto, serie)
             End If
 
         End If
@@ -131,9 +129,9 @@ Partial Public Class FrmTes01
                             If difd < vl Then
                                 Plg2 = Plg2 & DgvPedidos.Item("ID_Pedido", i).Value & " --> " & DgvPedidos.Item("Articulo", i).Value & ControlChars.Cr
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                    IClsManttoTablas.operacion("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (" & Me.TxtNoPedido.Text & ",'Ventas'," & difd & ",{^" & Format(IClsLlenaControl.FechaServer(), "yyyy/MM/dd") & "})")
+                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (@p0,'Ventas'," & difd & ",{^" & Format(IClsLlenaControl.FechaServer(), "yyyy/MM/dd") & "})", Val(Me.TxtNoPedido.Text))
                                 Else
-                                    IClsManttoTablas.operacion("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (" & Me.TxtNoPedido.Text & ",'Ventas'," & difd & ",'" & IClsLlenaControl.FechaServer().ToString("yyyyMMdd") & "')")
+                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO Tiempos_de_liberacion (Cfolio,depto,T_faltante,fecha) VALUES (@p0,'Ventas'," & difd & ",'" & IClsLlenaControl.FechaServer().ToString("yyyyMMdd") & "')", Val(Me.TxtNoPedido.Text))
                                 End If
                             End If
                         End If
@@ -158,6 +156,7 @@ Partial Public Class FrmTes01
 
 
     Private Sub DgvPedidos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvPedidos.CellClick
-        Me.LblEdo.Text = IClsDevuelveDts.DevuelveValor("clave", "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado ", "WHERE ctipodoc=10 and Cfolio=" & Me.TxtNoPedido.Text & " and partida=" & Me.DgvPedidos.CurrentRow.Index + 1 & " and tipodoc='P'", "S")
+        Dim dt As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT clave FROM tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado WHERE ctipodoc=10 and Cfolio=@p0 and partida=" & Me.DgvPedidos.CurrentRow.Index + 1 & " and tipodoc='P'", Val(Me.TxtNoPedido.Text))
+        Me.LblEdo.Text = If(dt.Rows.Count > 0, Trim(dt.Rows(0)(0).ToString), "NULL")
     End Sub
 End Class

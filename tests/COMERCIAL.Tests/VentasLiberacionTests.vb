@@ -214,6 +214,39 @@ Public Class VentasLiberacionTests
         End Try
     End Sub
 
+    ' F3 elige un pedido cuya serie lleva apóstrofo ("9306->O'"): la liberación, sin otro aviso, deja su
+    ' partida liberada.
+    <Fact>
+    Public Sub TesoreriaLiberaUnPedidoConApostrofoEnLaSerie()
+        AbreEmpresaDemo()
+        If Sql("SELECT ident FROM tblconceptostk WHERE ident=15 AND ctipodoc=10").Rows.Count = 0 Then SiembraEstado(15, "EN TESORERIA", 10)
+        Dim estadoLiberado As Integer = CInt(Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc=10 AND clave=@p0", "LIBERADO CRÉDITO").Rows(0)(0))
+        SiembraEstado(9302, "T", 40)
+        SiembraPedido(9306, 1, 15)
+        Sql("UPDATE admDocumentos SET CSERIEDOCUMENTO=@p1 WHERE CIDDOCUMENTO=@p0", 9306, "O'")
+        Sql("UPDATE seguimiento SET serie=@p1 WHERE cfolio=@p0", 9306, "O'")
+        Dim avisos As New List(Of String)
+        Dim t As Timer = Contesta("¿Desea autorizar", DialogResult.Yes, avisos)
+        Dim frm As New FrmTes01
+        Try
+            frm.Show()
+            Pausa(2)
+            Dim elige As Timer = EligeEnBusqueda("9306->O'", avisos)
+            Llama(frm, "Button4_Click", frm, EventArgs.Empty)
+            elige.Stop()
+            Assert.Equal("O'", CType(Campo(frm, "Txtserie"), TextBox).Text)
+            CType(Campo(frm, "txtPwd"), TextBox).Text = "admin"
+            Llama(frm, "TstEmbarque_Click", frm, EventArgs.Empty)
+            Assert.Equal({"¿Desea autorizar el crédito?"}, avisos.ToArray())
+            Assert.Equal(estadoLiberado, CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0 AND serie=@p1", 9306, "O'").Rows(0)(0)))
+        Finally
+            t.Stop()
+            frm.Close()
+            BorraPedido(9306)
+            Sql("DELETE FROM tblconceptostk WHERE ident IN (9301, 9302)")
+        End Try
+    End Sub
+
     ' Por selección, el pedido elegido; por fecha (09/03–15/03), el del 13/03 y no el del 25/03.
     <Fact>
     Public Sub ValidacionQuitaLaMarcaDePendienteDelPedidoElegido()

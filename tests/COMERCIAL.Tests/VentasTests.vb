@@ -839,4 +839,23 @@ Public Class VentasTests
             Next
         End Try
     End Sub
+
+    ' Pedidos (FrmVts08, instancia sin diseño): el seguimiento de la partida 1 de un pedido de serie "O'"
+    ' pasa al estado 1 (embarque) y la bitácora lo registra.
+    <Fact>
+    Public Sub SeguimientoDeUnPedidoConApostrofoEnLaSerie()
+        AbreEmpresaDemo()
+        BorraPedido(9433)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (@p0, 0, 'Ventas', 'P', @p1, 1, 0)", 9433, "O'")
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno("txtFolio", "Txtserie", "ChkEtiqueta", "ChkReetiqueta")
+            Asigna(frm, "ICLSLlenaControl", New CLSLlenaControl)
+            frm.txtFolio.Text = "9433"
+            frm.Txtserie.Text = "O'"
+            Llama(frm, "seguimientos", 1, "0", 1)
+            Assert.Equal(1, Sql("SELECT estado FROM seguimientolog WHERE cfolio=@p0 AND serie=@p1 AND estado=1", 9433, "O'").Rows.Count)
+        Finally
+            BorraPedido(9433)
+        End Try
+    End Sub
 End Class

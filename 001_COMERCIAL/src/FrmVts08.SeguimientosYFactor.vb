@@ -35,7 +35,7 @@ Partial Public Class FrmVts08
         Dim fecha As DateTime = ICLSLlenaControl.FechaServer()
         Dim edoact As String
         edoact = Trim(IClsDevuelveDts.DevuelveValor("Depto", "tblconceptostk", "WHERE Ident=" & idEdo & " AND ctipodoc=10", "S"))
-        If ClsFuncionesTK.ConsultaParametros("SELECT cfolio FROM seguimiento WHERE tipodoc='P' and cfolio = @p0 and serie=@p1 and partida=" & iPartida, Val(txtFolio.Text), Txtserie.Text).Rows.Count > 0 Then
+        If ClsFuncionesTK.ConsultaParametros("SELECT cfolio FROM seguimiento WHERE tipodoc='P' and cfolio = @p0 and serie=@p1 and partida=" & iPartida, Val(txtFolio.Text), Txtserie.Text).Rows.Count = 0 Then
             ''------inserción en seguimiento
             If sTipoSistema = "AdminPAQ" Then
                 ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimiento (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida,explo)values(@p0," & idEdo & ",@p1," & chketi & "," & chkreeti & "," & observ & "," & fecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P',@p2," & iPartida & ",0)", Val(txtFolio.Text), Trim(edoact), Txtserie.Text)

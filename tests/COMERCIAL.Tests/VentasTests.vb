@@ -858,4 +858,22 @@ Public Class VentasTests
             BorraPedido(9433)
         End Try
     End Sub
+
+    ' Pedidos (FrmVts08, instancia sin diseño): la partida 1 que ya tiene seguimiento (estado 0) cambia al
+    ' estado 1 en ese mismo renglón, sin que se agregue otro.
+    <Fact>
+    Public Sub SeguimientoExistenteCambiaDeEstadoSinDuplicarse()
+        AbreEmpresaDemo()
+        BorraPedido(9434)
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (@p0, 0, 'Ventas', 'P', '', 1, 0)", 9434)
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno("txtFolio", "Txtserie", "ChkEtiqueta", "ChkReetiqueta")
+            Asigna(frm, "ICLSLlenaControl", New CLSLlenaControl)
+            frm.txtFolio.Text = "9434"
+            Llama(frm, "seguimientos", 1, "0", 1)
+            Assert.Equal({1}, Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0", 9434).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+        Finally
+            BorraPedido(9434)
+        End Try
+    End Sub
 End Class

@@ -174,9 +174,9 @@ Partial Public Class FrmVts08
                         End If
                         Dim dfecha As Date = ICLSLlenaControl.FechaServer
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            Call IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(" & txtFolio.Text & "," & estado & ",'" & Trim(sdepto) & "'," & sEti & "," & sReEti & "," & stiposuspencion & "," & dfecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P')")
+                            Call ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(@p0," & estado & ",@p1," & sEti & "," & sReEti & "," & stiposuspencion & "," & dfecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P')", Val(txtFolio.Text), Trim(sdepto))
                         Else
-                            Call IClsManttoTablas.operacion("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(" & txtFolio.Text & "," & estado & ",'" & Trim(sdepto) & "'," & sEti & "," & sReEti & "," & stiposuspencion & ",'" & dfecha.ToString("yyyy/MM/dd HH:mm:ss") & "','P')")
+                            Call ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(@p0," & estado & ",@p1," & sEti & "," & sReEti & "," & stiposuspencion & ",'" & dfecha.ToString("yyyy/MM/dd HH:mm:ss") & "','P')", Val(txtFolio.Text), Trim(sdepto))
                         End If
                         txtFolio.Text = ""
                         txtPwd.Text = ""

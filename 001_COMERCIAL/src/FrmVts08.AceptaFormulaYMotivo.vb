@@ -176,7 +176,7 @@ Partial Public Class FrmVts08
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             Call ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(@p0," & estado & ",@p1," & sEti & "," & sReEti & "," & stiposuspencion & "," & dfecha.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P')", Val(txtFolio.Text), Trim(sdepto))
                         Else
-                            Call ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(@p0," & estado & ",@p1," & sEti & "," & sReEti & "," & stiposuspencion & ",'" & dfecha.ToString("yyyy/MM/dd HH:mm:ss") & "','P')", Val(txtFolio.Text), Trim(sdepto))
+                            Call ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog (cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc)values(@p0," & estado & ",@p1,@p2,@p3," & stiposuspencion & ",'" & dfecha.ToString("yyyy/MM/dd HH:mm:ss") & "','P')", Val(txtFolio.Text), Trim(sdepto), If(ChkEtiqueta.Checked, 1, 0), If(ChkReetiqueta.Checked, 1, 0))
                         End If
                         txtFolio.Text = ""
                         txtPwd.Text = ""

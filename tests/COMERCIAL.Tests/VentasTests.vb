@@ -876,4 +876,37 @@ Public Class VentasTests
             BorraPedido(9434)
         End Try
     End Sub
+
+    ' Pedidos (FrmVts08, instancia sin diseño): la solicitud de suspensión de un pedido en estado 2, con un
+    ' motivo, la contraseña del usuario y "Sí", queda en la bitácora de seguimiento sin otro aviso.
+    <Fact>
+    Public Sub SolicitudDeSuspensionQuedaEnLaBitacora()
+        AbreEmpresaDemo()
+        BorraPedido(9435)
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno("txtFolio", "txtPwd", "CmbMotivo", "ChkEtiqueta", "ChkReetiqueta", "LblInfo", "picMensajes", "pnlOpciones", "pnlMsg", "grbDetalle", "pnlTotales", "bgwLlenar")
+            Asigna(frm, "ICLSLlenaControl", New CLSLlenaControl)
+            Asigna(frm, "IClsAutomatizacionOffice", New ClsAutomatizacionOffice)
+            Asigna(frm, "claveUser", "admin")
+            frm.estado = "2"
+            frm.txtFolio.Text = "9435"
+            frm.txtPwd.Text = "admin"
+            Dim motivos As New DataTable
+            motivos.Columns.Add("Ident", GetType(Integer))
+            motivos.Columns.Add("Descrip")
+            motivos.Rows.Add(7, "A petición del cliente")
+            frm.CmbMotivo.BindingContext = New BindingContext
+            frm.CmbMotivo.DisplayMember = "Descrip"
+            frm.CmbMotivo.ValueMember = "Ident"
+            frm.CmbMotivo.DataSource = motivos
+            Dim avisos As New List(Of String)
+            Using si As Timer = ContestaSi(avisos), t As Timer = CierraAvisos(avisos)
+                Llama(frm, "BtnSolicitud_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.Equal({"Verifica si tu motivo de petición de suspención es el correcto!!"}, avisos.ToArray())
+            Assert.Equal(1, Sql("SELECT estado FROM seguimientolog WHERE cfolio=@p0 AND estado=2 AND observacio=7 AND tipodoc='P'", 9435).Rows.Count)
+        Finally
+            BorraPedido(9435)
+        End Try
+    End Sub
 End Class

@@ -65,9 +65,9 @@ Partial Public Class FrmVts08
                 factor1 = 0
             Else
                 If sTipoSistema = "AdminPAQ" Then
-                    num = IClsDevuelveDts.DevuelveValor("cimporte01", "MGW10005", "WHERE Ccodigop01 ='" & codigo & "'", "S")
+                    num = ClsFuncionesTK.ConsultaParametros("SELECT cimporte01 FROM MGW10005 WHERE Ccodigop01 = @p0", codigo).Rows(0)(0)
                 Else
-                    num = IClsDevuelveDts.DevuelveValor("CIMPORTEEXTRA1", "admProductos", "WHERE CCODIGOPRODUCTO ='" & codigo & "'", "S")
+                    num = ClsFuncionesTK.ConsultaParametros("SELECT CIMPORTEEXTRA1 FROM admProductos WHERE CCODIGOPRODUCTO = @p0", codigo).Rows(0)(0)
                 End If
                 If num > 0 Then
                     Dim aux As Double = FormatNumber(cantidad / num, 0)

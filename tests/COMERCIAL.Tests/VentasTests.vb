@@ -909,4 +909,24 @@ Public Class VentasTests
             BorraPedido(9435)
         End Try
     End Sub
+
+    ' Pedidos (FrmVts08, instancia sin diseño), cliente de stock: 24 piezas de un producto de código "PZA 1/2'"
+    ' que se empaca de 12 en 12 dan la cantidad sugerida de 24.
+    <Fact>
+    Public Sub FactorDeEmpaqueDeUnProductoConApostrofoEnElCodigo()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=@p0", 9436)
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CIMPORTEEXTRA1) VALUES (@p0, @p1, 'TUBO MEDIA PULGADA', 12)", 9436, "PZA 1/2'")
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno()
+            Asigna(frm, "varClienteStock", CByte(1))
+            Dim args As Object() = {24.0, "PZA 1/2'", "TUBO MEDIA PULGADA", 0.0}
+            Using CierraAvisos(New List(Of String))
+                GetType(FrmVts08).GetMethod("factor", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(Double).MakeByRefType(), GetType(String).MakeByRefType(), GetType(String).MakeByRefType(), GetType(Double).MakeByRefType()}, Nothing).Invoke(frm, args)
+            End Using
+            Assert.Equal(24.0, CDbl(args(3)))
+        Finally
+            Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=@p0", 9436)
+        End Try
+    End Sub
 End Class

@@ -12,9 +12,9 @@ Partial Public Class ClsFuncionesTK
 
     ''' <summary>
     ''' Two passes over the rows. The first recalculates every row whose RevisadoT is not "SI" and
-    ''' chains each end into the next row's start. The second checks rows marked "NO" against parent
-    ''' and child rows in PLANEA_PRODUCCION. The return value is bbandera_P, set to 3 or 4 when the
-    ''' user answers No; a later No overwrites an earlier one.
+    ''' chains each end into the next row's start. The second checks the rows marked "NO" when the
+    ''' call began against parent and child rows in PLANEA_PRODUCCION. The return value is
+    ''' bbandera_P, set to 3 or 4 when the user answers No; a later No overwrites an earlier one.
     ''' </summary>
     Function Act_Fechas(ByRef bbandera_P As Byte, ByVal ORDENMOV As DataTable)
         Dim Id_E As Integer
@@ -25,6 +25,7 @@ Partial Public Class ClsFuncionesTK
         Dim respuesta As DialogResult
         'Actualizamos las fechas y tiempos de cada componente provenientes del tiempo del nodo hijo y del expan en MRP
         Id_E = ORDENMOV.Rows.Count - 1
+        Dim noRevisados As List(Of DataRow) = ORDENMOV.Rows.Cast(Of DataRow).Where(Function(r) r("RevisadoT") = "NO").ToList()
         If ORDENMOV.Rows.Count >= 1 Then
             For con = 0 To ORDENMOV.Rows.Count - 1 'Code Analyzer Deshabilitar
                 If ORDENMOV.Rows(con)("RevisadoT") <> "SI" Then
@@ -132,7 +133,7 @@ Partial Public Class ClsFuncionesTK
 
         If ORDENMOV.Rows.Count >= 1 Then
             For con = 0 To ORDENMOV.Rows.Count - 1 'Code Analyzer Deshabilitar
-                If ORDENMOV.Rows(con)("RevisadoT") = "NO" Then
+                If noRevisados.Contains(ORDENMOV.Rows(con)) Then
                     Dim d_FechaInicialA_NodoB As Date
                     Dim tot, nodo, ocomP01 As String
                     Dim orden As Long

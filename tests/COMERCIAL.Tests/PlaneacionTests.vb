@@ -26,6 +26,36 @@ Public Class PlaneacionTests
         Assert.Equal("2", partes(4))
     End Sub
 
+    ' ClsFuncionesTK.Act_Fechas: un componente sin revisar ("NO") se recalcula y luego se revisa contra
+    ' su padre y sus hijos en planea_produccion. Sin padre ni hijos que empiecen a tiempo avisa de
+    ' ambos, y el No del usuario (el aviso se cierra) deja la bandera en 4.
+    <Fact>
+    Public Sub ActFechasRevisaElComponenteSinRevisar()
+        AbreEmpresaDemo()
+        Dim lunes As New Date(2030, 1, 7)
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9511)
+        Dim orden As New DataTable
+        For Each c In {"Padre", "Codigo", "Folio", "CCodigoP01", "RevisadoT", "Maquina"}
+            orden.Columns.Add(c, GetType(String))
+        Next
+        For Each c In {"Orden", "Serie", "Turno_Ini", "Dias", "Turnos", "Turno_ex", "IdTurno", "Turno_Fin"}
+            orden.Columns.Add(c, GetType(Integer))
+        Next
+        orden.Columns.Add("Fecha_Ini", GetType(Date)) : orden.Columns.Add("Fecha_Fin", GetType(Date))
+        orden.Columns.Add("DurHoras", GetType(Double)) : orden.Columns.Add("Horas_ext", GetType(Double))
+        orden.Columns.Add("BNoLaboral", GetType(Boolean))
+        Dim r As DataRow = orden.Rows.Add("PT001", "MP001", "", "MP001", "NO", "", 9511, 1, 1, 5, 3, 0, 0, 1)
+        r("Fecha_Ini") = lunes : r("DurHoras") = 0 : r("Horas_ext") = 0 : r("BNoLaboral") = False
+        Dim avisos As New List(Of String), bandera As Byte = 0
+        Using CierraAvisos(avisos)
+            Call New ClsFuncionesTK().Act_Fechas(bandera, orden)
+        End Using
+        Assert.Equal("SI", r("RevisadoT"))
+        Assert.True(avisos.Count = 2 AndAlso avisos(0).Contains("La fecha del padre del Componente MP001") AndAlso
+                    avisos(1).Contains("La fecha del hijo del Componente MP001"), String.Join(" | ", avisos))
+        Assert.Equal(4, CInt(bandera))
+    End Sub
+
     ' Trabajo: Planeación (FrmPln02) carga las órdenes al abrir (cargarDatos, en segundo plano). La forma
     ' no se arma aquí (runtime de protección): se corre la carga sobre una instancia sin diseño. Una
     ' orden con folio X (sin seguimiento) se agrega a la lista; su ASIGNA_T 'FALSE' no cabía en la

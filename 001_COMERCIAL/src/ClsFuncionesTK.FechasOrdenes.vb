@@ -155,7 +155,7 @@ Partial Public Class ClsFuncionesTK
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             TRelTmp = ICLSdevuelveDts.DevuelveDTS("IDPRODU01, FINICIAL", "PLANEA_PRODUCCION", " WHERE ORDEN=" & orden & " AND FOLIO=" & TextoVfp(oper) & " AND SERIE=" & serie & " AND CODIGO=" & TextoVfp(nodo) & " AND (FINICIAL<=" & fech.ToString("{^yyyy/MM/dd HH:mm:ss}") & " AND FINICIAL!={})").Tables(0)
                         Else
-                            TRelTmp = ICLSdevuelveDts.DevuelveDTS("IDPRODU01, FINICIAL", "PLANEA_PRODUCCION", " WHERE ORDEN=" & orden & " AND FOLIO='" & oper.Replace("'", "''") & "' AND SERIE=" & serie & " AND CODIGO='" & nodo.Replace("'", "''") & "' AND (FINICIAL<='" & fech.ToString("yyyy/MM/dd HH:mm:ss") & "' AND FINICIAL!=NULL)").Tables(0)
+                            TRelTmp = ICLSdevuelveDts.DevuelveDTS("IDPRODU01, FINICIAL", "PLANEA_PRODUCCION", " WHERE ORDEN=" & orden & " AND FOLIO='" & oper.Replace("'", "''") & "' AND SERIE=" & serie & " AND CODIGO='" & nodo.Replace("'", "''") & "' AND (FINICIAL<='" & fech.ToString("yyyy/MM/dd HH:mm:ss") & "' AND FINICIAL IS NOT NULL)").Tables(0)
                         End If
 
                         ' No parent row starting on or before this start; the user decides whether
@@ -181,7 +181,7 @@ Partial Public Class ClsFuncionesTK
                             ' Only children in sections 1 or 2 are checked.
                             TRelTmp = ICLSdevuelveDts.DevuelveDTS("IDPRODU01, FINICIAL", "PLANEA_PRODUCCION", " WHERE ORDEN=" & orden & " AND FOLIO=" & TextoVfp(oper) & " AND SERIE=" & serie & " AND PADRE=" & TextoVfp(tot) & " AND (SECCION=1 OR SECCION=2) AND (FINICIAL<=" & fech.ToString("{^yyyy/MM/dd HH:mm:ss}") & " AND FINICIAL!={})").Tables(0)
                         Else
-                            TRelTmp = ICLSdevuelveDts.DevuelveDTS("IDPRODU01, FINICIAL", "PLANEA_PRODUCCION", " WHERE ORDEN=" & orden & " AND FOLIO='" & oper.Replace("'", "''") & "' AND SERIE=" & serie & " AND PADRE='" & tot.Replace("'", "''") & "' AND (SECCION=1 OR SECCION=2) AND (FINICIAL<='" & fech.ToString("yyyy/MM/dd HH:mm:ss") & "' AND FINICIAL!=NULL)").Tables(0)
+                            TRelTmp = ICLSdevuelveDts.DevuelveDTS("IDPRODU01, FINICIAL", "PLANEA_PRODUCCION", " WHERE ORDEN=" & orden & " AND FOLIO='" & oper.Replace("'", "''") & "' AND SERIE=" & serie & " AND PADRE='" & tot.Replace("'", "''") & "' AND (SECCION=1 OR SECCION=2) AND (FINICIAL<='" & fech.ToString("yyyy/MM/dd HH:mm:ss") & "' AND FINICIAL IS NOT NULL)").Tables(0)
                         End If
 
                         If TRelTmp.Rows.Count < 1 Then

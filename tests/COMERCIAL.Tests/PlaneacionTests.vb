@@ -27,13 +27,14 @@ Public Class PlaneacionTests
     End Sub
 
     ' ClsFuncionesTK.Act_Fechas: un componente sin revisar ("NO") se recalcula y luego se revisa contra
-    ' su padre y sus hijos en planea_produccion. Sin padre ni hijos que empiecen a tiempo avisa de
-    ' ambos, y el No del usuario (el aviso se cierra) deja la bandera en 4.
+    ' su padre y sus hijos en planea_produccion. Su padre empezó el día anterior; sin hijos que
+    ' empiecen a tiempo avisa, y el No del usuario (el aviso se cierra) deja la bandera en 4.
     <Fact>
     Public Sub ActFechasRevisaElComponenteSinRevisar()
         AbreEmpresaDemo()
         Dim lunes As New Date(2030, 1, 7)
         Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9511)
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, serie, finicial) VALUES (@p0, '', 'OP', '', '0', 'PT001', 1, 1, '1', @p1)", 9511, lunes.AddDays(-1))
         Dim orden As New DataTable
         For Each c In {"Padre", "Codigo", "Folio", "CCodigoP01", "RevisadoT", "Maquina"}
             orden.Columns.Add(c, GetType(String))
@@ -51,9 +52,9 @@ Public Class PlaneacionTests
             Call New ClsFuncionesTK().Act_Fechas(bandera, orden)
         End Using
         Assert.Equal("SI", r("RevisadoT"))
-        Assert.True(avisos.Count = 2 AndAlso avisos(0).Contains("La fecha del padre del Componente MP001") AndAlso
-                    avisos(1).Contains("La fecha del hijo del Componente MP001"), String.Join(" | ", avisos))
+        Assert.True(avisos.Count = 1 AndAlso avisos(0).Contains("La fecha del hijo del Componente MP001"), String.Join(" | ", avisos))
         Assert.Equal(4, CInt(bandera))
+        Sql("DELETE FROM planea_produccion WHERE orden = @p0", 9511)
     End Sub
 
     ' Trabajo: Planeación (FrmPln02) carga las órdenes al abrir (cargarDatos, en segundo plano). La forma

@@ -154,6 +154,32 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' FrmAmp01 (no se arma en Mono: instancia sin diseño con sus controles), salida con otra fecha
+    ' (verificaFechaExistencias): el componente MP001, de nombre TUBO 1/2', se consulta sin aviso de
+    ' error y la lista de componentes se limpia.
+    <Fact>
+    Public Sub SalidaDeMateriaPrimaConOtraFechaAceptaUnApostrofoEnElProducto()
+        AbreEmpresaDemo()
+        Dim frm As COMERCIAL.FrmAmp01 = SinDiseno(Of COMERCIAL.FrmAmp01)()
+        Asigna(frm, "iclsDevuelveDts", New COMERCIAL.CLSdevuelveDts)
+        Asigna(frm, "sMovimiento", "Salida")
+        For Each nombre In {"TxtFecha", "dtpfechaMov", "TxtCodigo", "txtCant", "txtDescComp", "txtSeriePla", "DgvComponente", "DgvEntradas"}
+            Dim p As PropertyInfo = GetType(COMERCIAL.FrmAmp01).GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+            p.SetValue(frm, Activator.CreateInstance(p.PropertyType))
+        Next
+        Dim grid As DataGridView = CType(Campo(frm, "DgvComponente"), DataGridView)
+        grid.AllowUserToAddRows = False
+        For c As Integer = 1 To 14
+            grid.Columns.Add("c" & c, "")
+        Next
+        grid.Rows.Add("MP001", "TUBO 1/2'", "1", "PZA", "1", "0", "0", "", "", "N/A", "MP001", "", "", "")
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            Llama(frm, "verificaFechaExistencias")
+        End Using
+        Assert.True(avisos.Count = 0 AndAlso grid.Rows.Count = 0, String.Join(" | ", avisos))
+    End Sub
+
     ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
     ' con folio vacío o con la letra de la empresa (E01-…, que Val leía como exponente): la orden elegida
     ' con F3 o tecleada carga su estado, su producto terminado y sus mezclas (sección 4), también sobre otra ya cargada

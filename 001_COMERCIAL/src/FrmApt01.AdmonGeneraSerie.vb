@@ -11,7 +11,8 @@ Partial Public Class FrmApt01
                 PicMsg.Focus()
             Else
                 Dim Unidad As String
-                Unidad = iclsDevuelveDts.DevuelveValor("Cidunidad", "Mgw10026", "WHERE Cnombreu01 ='" & MaskedTextBox1.Text & "'", "S")
+                Dim dtUnidad As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Cidunidad FROM Mgw10026 WHERE Cnombreu01 = @p0", MaskedTextBox1.Text)
+                Unidad = If(dtUnidad.Rows.Count > 0, Trim(dtUnidad.Rows(0)(0).ToString), "NULL")
                 dgvEntradas2.Rows.Add(TxtProd.Text, txtDescrip.Text, cmbAlmAdmon.SelectedValue, FormatNumber(txtAdmincant.Text, 2), CmbOrdPro.Text.Trim, idprod, idAlmacen, Unidad, identif, movExtra)
                 tsbGuardar.Enabled = True
             End If

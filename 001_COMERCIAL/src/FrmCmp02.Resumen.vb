@@ -8,9 +8,9 @@ Partial Public Class FrmCmp02
             Dim sIdAlmacen = Nothing
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                sIdAlmacen = ICLSdevuelveDTS.DevuelveValor("cidalmacen", "mgw10003", "WHERE cnombrea01='" & cmbAlmacen.Text & "'", "S").Trim
+                sIdAlmacen = If(ClsFuncionesTK.ConsultaParametros("SELECT cidalmacen FROM mgw10003 WHERE cnombrea01=@p0", cmbAlmacen.Text).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
             Else
-                sIdAlmacen = ICLSdevuelveDTS.DevuelveValor("cidalmacen", "admalmacenes", "WHERE cnombrealmacen='" & cmbAlmacen.Text & "'", "S").Trim
+                sIdAlmacen = If(ClsFuncionesTK.ConsultaParametros("SELECT cidalmacen FROM admalmacenes WHERE cnombrealmacen=@p0", cmbAlmacen.Text).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
             End If
             dgvResumen.ClearSelection()
             dgvResumen.Rows.Clear()

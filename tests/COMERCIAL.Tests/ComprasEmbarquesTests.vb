@@ -629,6 +629,35 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
+    ' Regla: "Buscar" con un almacén cuyo nombre lleva apóstrofo (ALMACEN D'ANGELO) da sus mínimos y máximos.
+    <Fact>
+    Public Sub LiberacionDeMrpConApostrofoEnElAlmacen()
+        AbreEmpresaDemo()
+        Dim anterior As String = SiembraOrdenMrp()
+        Sql("UPDATE admAlmacenes SET CNOMBREALMACEN=@p0 WHERE CIDALMACEN=@p1", "ALMACEN D'ANGELO", 9870)
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmCmp02
+                frm.Show()
+                frm.cmbAlmacen.Text = "ALMACEN D'ANGELO"
+                frm.rdbFolio.Checked = True
+                For Each cmb As ComboBox In {frm.CmbOrdProdIni, frm.CmbOrdProdFin}
+                    cmb.SelectedIndex = cmb.Items.Cast(Of DataRowView).ToList().FindIndex(Function(o) o("orden").ToString = "9870A01->OP")
+                Next
+                Llama(frm, "ToolStripButton3_Click", frm, EventArgs.Empty)
+                Dim limite As Date = Now.AddSeconds(30)
+                Do While (frm.BW1.IsBusy OrElse frm.dgvResumen.Rows.Count = 0) AndAlso Now < limite AndAlso avisos.Count = 0
+                    Application.DoEvents()
+                Loop
+                Assert.Empty(avisos)
+                Dim r As DataGridViewRow = frm.dgvResumen.Rows(0)
+                Assert.Equal({100.0, 10.0}, {CDbl(r.Cells("cMaximo").Value), CDbl(r.Cells("cMinimos").Value)})
+            End Using
+        Finally
+            BorraOrdenMrp(anterior)
+        End Try
+    End Sub
+
     ' Pedido 9821 (seguimiento 10) del cliente demo con dos partidas pendientes: 10 de PT001 y 6 de
     ' MP002, cada una con un lote de la empresa (letra A) en el almacén 1.
     Private Shared Function SiembraPedidoAEmbarcar() As List(Of String)

@@ -192,13 +192,12 @@ Partial Public Class FrmCng01
             For Each dr As DataRow In dttMensajes.Rows
                 If dr.RowState = DataRowState.Modified Then
                     cadacue = PreparaCadenaMemo(dr("cuerpo").ToString, 1)
-                    cadafirma = PreparaCadenaMemo(dr("firma").ToString, 2)
+                    cadafirma = dr("firma").ToString
 
                     If ICLSDevuelveDts.DevuelveBand("operacion", "tbl00003tk", "WHERE operacion = " & dr("operacion") & " AND subopera = " & dr("subopera")) > 0 Then
-                        ICLSManttoTablas.operacion("UPDATE tbl00003tk SET asunto = '" & dr("asunto").ToString & "', cuerpo = '" & cadacue & "', firma = '" & cadafirma & "'" + " WHERE operacion = " & dr("operacion") & " AND subopera = " & dr("subopera"))
+                        ClsFuncionesTK.ConsultaParametros("UPDATE tbl00003tk SET asunto = @p0, cuerpo = @p1, firma = @p2 WHERE operacion = " & dr("operacion") & " AND subopera = " & dr("subopera"), dr("asunto").ToString, cadacue, cadafirma)
                     Else
-                        ICLSManttoTablas.operacion("INSERT INTO tbl00003tk VALUES (" & dr("operacion") & ", " & dr("subopera") & ", '" & dr("asunto").ToString & _
-                                                   "', '" & cadacue & "', '" & cadafirma & "')")
+                        ClsFuncionesTK.ConsultaParametros("INSERT INTO tbl00003tk VALUES (" & dr("operacion") & ", " & dr("subopera") & ", @p0, @p1, @p2)", dr("asunto").ToString, cadacue, cadafirma)
                     End If
                 End If
             Next

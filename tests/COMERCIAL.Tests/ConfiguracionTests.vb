@@ -177,6 +177,40 @@ Public Class ConfiguracionTests
         End Try
     End Sub
 
+    ' Control de Procesos (FrmCng01), Guardar: el asunto, el cuerpo y la firma del aviso de la operación 9613, puestos
+    ' en su renglón como lo hacen sus cajas, se guardan tal cual aunque lleven apóstrofo.
+    <Fact>
+    Public Sub MensajeConApostrofoEnFrmCng01SeGuardaTalCual()
+        AbreEmpresaDemo()
+        Dim correo As DataTable = Sql("SELECT ident, clave, descrip, depto, ctipodoc, valida FROM tblconceptostk WHERE ctipodoc IN (5000, 5003)")
+        Sql("DELETE FROM tbl00003tk WHERE operacion = 9613")
+        Sql("DELETE FROM tbl00002tk WHERE operacion = 9613")
+        Sql("INSERT INTO tbl00002tk (operacion, subopera, descrip, para_to, para_cc, para_bcc) VALUES (9613, 1, 'PRUEBA 9613', '', '', '')")
+        Dim avisos As New List(Of String)
+        Try
+            EnLaOpcion(Of FrmCng01)("M80001", avisos,
+                Sub(frm)
+                    Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
+                    Dim fila As DataRow = CType(Campo(frm, "dttMensajes"), DataTable).Rows.Cast(Of DataRow).Single(Function(r) CInt(r("operacion")) = 9613)
+                    fila("asunto") = "Pedido de O'Brien"
+                    fila("cuerpo") = "Su tubo de 1/2' salió"
+                    fila("firma") = "Atte. D'Angelo"
+                    Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
+                    Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
+                End Sub)
+            Assert.Empty(avisos)
+            Dim msn As DataTable = Sql("SELECT asunto, cuerpo, firma FROM tbl00003tk WHERE operacion = 9613 AND subopera = 1")
+            Assert.Equal({"Pedido de O'Brien", "Su tubo de 1/2' salió", "Atte. D'Angelo"}, msn.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Finally
+            Sql("DELETE FROM tbl00003tk WHERE operacion = 9613")
+            Sql("DELETE FROM tbl00002tk WHERE operacion = 9613")
+            Sql("DELETE FROM tblconceptostk WHERE ctipodoc IN (5000, 5003)")
+            For Each r As DataRow In correo.Rows
+                Sql("INSERT INTO tblconceptostk(ident, clave, descrip, depto, ctipodoc, valida) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", r.ItemArray)
+            Next
+        End Try
+    End Sub
+
     ' Usuarios (FrmGen07) desde el menú: Guardar recién abierta no cambia a ningún usuario; Nuevo, datos,
     ' el puerto tecla a tecla y SSL, Guardar: el usuario queda en tbl00001tk de CompacWAdmin con su puerto
     ' de tres cifras y SSL.

@@ -23,7 +23,7 @@ Partial Public Class ClsFuncionesSDK
             'Se inserta el encabezado del documento
             folio = 0
 
-            iClsManttoTablas.operacion("INSERT INTO transacciodocto(moneda,tipocambio,importe,descuento,descuento2,sistemorig,concepto,serie,fecha,codcteprov,codagente,referencia,afecta,gasto1,gasto2,gasto3,tipomov,edotrans,concep,folio,observdoc,muestra) VALUES(" & idMod & "," & TipoCambio & ",0.0,0.0,0.0,'10','" & CodConcepto & "','" & cseriepo01 & "','" & fecha & "','" & codCteProv & "','" & CodAgente & "','" & referencia & "','0',0.0,0.0,0.0,'" & tipoMov & "',0,'" & concepto & "',0,'" & sObserv & "',0)")
+            ClsFuncionesTK.ConsultaParametros("INSERT INTO transacciodocto(moneda,tipocambio,importe,descuento,descuento2,sistemorig,concepto,serie,fecha,codcteprov,codagente,referencia,afecta,gasto1,gasto2,gasto3,tipomov,edotrans,concep,folio,observdoc,muestra) VALUES(@p0,@p1,0.0,0.0,0.0,'10',@p2,@p3,@p4,@p5,@p6,@p7,'0',0.0,0.0,0.0,@p8,0,@p9,0,@p10,0)", idMod, TipoCambio, CodConcepto, cseriepo01, fecha, codCteProv, CodAgente, referencia, If(tipoMov, ""), concepto, sObserv)
 
             'Se obtiene el folio del docto insertado
             folio = iclsDevuelveDts.DevuelveValor("TOP 1 iddocto", "transacciodocto", "ORDER BY iddocto desc", "S").Trim
@@ -190,7 +190,7 @@ Partial Public Class ClsFuncionesSDK
                 Dim fechaActual As Date = Now
 
                 'Inserción de movimientos
-                iClsManttoTablas.operacion("INSERT INTO transacciomovi (iddocto,consec,unidades,precio,costo,codprod,codalm,referen,codclasif,ordprod,idprod,idalm,idunidad,lote,doctoext,series,fechaprod,observmov,loteop,lotepro,lotecom) VALUES(" & folio & "," & multiplo & "," & cantidad & "," & precio & "," & costo & "," & "'" & codigoP & "','" & almacen & "','" & referencia & "','','" & sRefDestino & "'," & idprodu01 & "," & idAlmacen01 & "," & cunidades01 & ",'" & clote01 & "','" & cnumerom01 & "','" & sSerie & "','" & fechaActual.ToString("yyyyMMdd") & "','" & idEstudio & "','" & cLoteOp & "','" & cLotePro & "','" & cLoteComp & "')")
+                ClsFuncionesTK.ConsultaParametros("INSERT INTO transacciomovi (iddocto,consec,unidades,precio,costo,codprod,codalm,referen,codclasif,ordprod,idprod,idalm,idunidad,lote,doctoext,series,fechaprod,observmov,loteop,lotepro,lotecom) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,'',@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17,@p18,@p19)", folio, multiplo, cantidad, precio, costo, codigoP, almacen, referencia, sRefDestino, idprodu01, idAlmacen01, cunidades01, clote01, cnumerom01, CStr(sSerie), fechaActual.ToString("yyyyMMdd"), If(idEstudio, ""), If(cLoteOp, ""), If(cLotePro, ""), If(cLoteComp, ""))
 
             Next
 

@@ -52,6 +52,31 @@ Public Class DocumentosSdkTests
         End Sub)
     End Sub
 
+    ' La salida de FrmAlm06 (concepto MP) que guardarTransaccion anota en transacciodocto/transacciomovi:
+    ' una referencia y una observación con apóstrofo quedan tal cual en el documento y su movimiento.
+    <Fact>
+    Public Sub TransaccionGuardaReferenciaYObservacionConApostrofo()
+        AbreEmpresaDemo()
+        Dim ultimo As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
+        Dim grd As New DataGridView With {.AllowUserToAddRows = False}
+        For Each columna As String In {"codigo", "cant", "almacen", "Column5", "Column18", "Column23", "ctipo", "cseries", "cobserv1"}
+            grd.Columns.Add(columna, columna)
+        Next
+        grd.Rows.Add("MP001", 2.5, "1", "9470->OP", "PZA", "", "", "", "")
+        Dim avisos As New List(Of String)
+        Try
+            Using CierraAvisos(avisos)
+                Call New ClsFuncionesSDK().guardarTransaccion("14/05/2026", "3", grd, "Tubo 1/2' D'Angelo", 1, "(Ninguno)", "", 1, 0, 0, "", 0, 0, "Salida", "MP", 0, "Revisó O'Brien")
+            End Using
+            Assert.Empty(avisos)
+            Dim tran = Sql("SELECT D.referencia, D.observdoc, M.referen, M.codprod FROM transacciodocto D INNER JOIN transacciomovi M ON M.iddocto=D.iddocto WHERE D.iddocto > @p0", ultimo)
+            Assert.Equal({"Tubo 1/2' D'Angelo", "Revisó O'Brien", "Tubo 1/2' D'Angelo", "MP001"}, Fila(tran.Rows(0)))
+        Finally
+            Sql("DELETE FROM transacciomovi WHERE iddocto > @p0", ultimo)
+            Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", ultimo)
+        End Try
+    End Sub
+
     ' FRMPLN04 revisa isEditable y cambia las unidades con CLSMovimiento.Update sobre la llave del
     ' documento: un movimiento sin grabar no es editable, y si el SDK no encuentra el documento de la
     ' llave, Update regresa su error, getMessage da su texto y las unidades no cambian.

@@ -120,12 +120,12 @@ Partial Public Class FrmCos10
                         sFechaOrden = "'" & dtpFecha.Value.ToString("yyyy/MM/dd") & "'"
                     End If
 
-                    If dgvProrrateo.Item(cMP02.Name, i).Value Is Nothing = True Then
+                    If dgvProrrateo.Item(cMP06.Name, i).Value Is Nothing = True Then
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "I").Trim
+                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", "I").Trim
                         Else
-                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "I").Trim
+                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", "I").Trim
                         End If
 
                     Else

@@ -1199,4 +1199,60 @@ Public Class CostosTests
         End Try
     End Sub
 
+    ' Dist. de servicios (FrmCos10; no se arma aquí, runtime de protección): Guardar del folio 9790 sobre una instancia
+    ' sin diseño, con la rejilla como la deja Aceptar: el encabezado del flete SV9791, la orden 9790D01->OP del
+    ' producto (10 piezas a 20, le tocan 50) y el renglón de cierre. Da los avisos de Guardar.
+    Private Shared Function GuardaDistribucion(codigo As String) As List(Of String)
+        BorraDistribucion9790()
+        SiembraProducto(9790, codigo, "TUBO 9790")
+        SiembraProducto(9791, "SV9791", "FLETE 9791")
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDDOCUMENTODE, CFOLIO, CESTADOCONTABLE, CIMPRESO) VALUES (9790, 32, 9790, 1, 1)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CUNIDADES, CCOSTOCAPTURADO, CTEXTOEXTRA1) VALUES (9790, 9790, 32, 9790, 10, 20, '9790D01->OP')")
+        Dim frm As FrmCos10 = SinDiseno(Of FrmCos10)()
+        Asigna(frm, "iCLSdevuelveDts", New CLSdevuelveDts)
+        Asigna(frm, "iClsManttoTablas", New ClsManttoTablas)
+        Asigna(frm, "iclsFuncionesSDK", New ClsFuncionesSDK)
+        Asigna(frm, "lstDistribucion", New List(Of FrmCos10.estDistribucion))
+        frm.txtFolio = New TextBox With {.Text = "9790"}
+        frm.dtpFecha = New DateTimePicker With {.Value = New Date(2030, 1, 15)}
+        frm.pgbProceso = New ProgressBar
+        frm.pnlProceso = New Panel
+        frm.dgvProrrateo = New DataGridView With {.AllowUserToAddRows = False}
+        For Each nombre As String In {"cMP01", "cMP02", "cMP03", "cCostoTotal", "cMP04", "cMP05", "cMP06", "cIdMovi", "idDocumento", "cFolio"}
+            Dim columna As New DataGridViewTextBoxColumn With {.Name = nombre}
+            GetType(FrmCos10).GetProperty(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(frm, columna)
+            frm.dgvProrrateo.Columns.Add(columna)
+        Next
+        frm.dgvProrrateo.Rows.Add("SV9791", "FLETE 9791")
+        frm.dgvProrrateo.Rows.Add("9790D01->OP", codigo, "1", "2.00", "10.00", "20.00", "1.00", "10.00", "1.00", "50.00")
+        frm.dgvProrrateo.Rows.Add("", "", "1.00", Nothing, Nothing, Nothing, Nothing, "10.00", "1.00", "50.00")
+        Dim avisos As New List(Of String)
+        Using CierraAvisos(avisos)
+            Llama(frm, "tsbGuardar_Click", Nothing, EventArgs.Empty)
+        End Using
+        Return avisos
+    End Function
+
+    Private Shared Sub BorraDistribucion9790()
+        Sql("DELETE FROM tblmovcostos WHERE idmovim = 9790")
+        Sql("DELETE FROM tblDistribucion WHERE folio = 9790")
+        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = 9790")
+        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO = 9790")
+        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9790, 9791)")
+    End Sub
+
+    ' Regla (FrmCos10, Guardar): la entrada de la orden sube a 25 y el folio queda en tblDistribucion con el
+    ' id de su servicio, que da el código del renglón de encabezado.
+    <Fact>
+    Public Sub DistribucionDeServiciosGuardaElFolioConSuServicio()
+        AbreEmpresaDemo()
+        Try
+            Assert.Equal({"El proceso termino de forma exitosa"}, GuardaDistribucion("PT9790"))
+            Assert.Equal(25D, CDec(Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO = 9790")(0)(0)))
+            Assert.Equal("9790D01->OP|9790|9791", String.Join("|", Sql("SELECT Ordenpro, CAST(idprodu01 AS int), CAST(idservic AS int) FROM tblDistribucion WHERE folio = 9790")(0).ItemArray.Select(Function(v) CStr(v).Trim)))
+        Finally
+            BorraDistribucion9790()
+        End Try
+    End Sub
+
 End Class

@@ -22,9 +22,9 @@ Partial Public Class FrmCos10
             For i As Integer = 0 To dgvProrrateo.Rows.Count - 1
                 Dim tabla As DataTable
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                    tabla = iCLSdevuelveDts.DevuelveDTS("M10.CIDMOVIM01,M08.ciddocum01,cfolio,cestadoc01", "mgw10008 M08 INNER JOIN mgw10010 M10 ON M08.ciddocum01=M10.ciddocum01", "where CIDDOCUM02=32 and CTEXTOEX01='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", 0).Tables(0)
+                    tabla = ClsFuncionesTK.ConsultaParametros("SELECT M10.CIDMOVIM01,M08.ciddocum01,cfolio,cestadoc01 FROM mgw10008 M08 INNER JOIN mgw10010 M10 ON M08.ciddocum01=M10.ciddocum01 where CIDDOCUM02=32 and CTEXTOEX01=@p0", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
                 Else
-                    tabla = iCLSdevuelveDts.DevuelveDTS("M10.CIDMOVIMIENTO,M08.ciddocumento,CFOLIO,CESTADOCONTABLE", "admDocumentos M08 inner join admMovimientos M10 on M08.CIDDOCUMENTO=M10.CIDDOCUMENTO", "where M08.CIDDOCUMENTODE=32 and M10.CTEXTOEXTRA1='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", 0).Tables(0)
+                    tabla = ClsFuncionesTK.ConsultaParametros("SELECT M10.CIDMOVIMIENTO,M08.ciddocumento,CFOLIO,CESTADOCONTABLE FROM admDocumentos M08 inner join admMovimientos M10 on M08.CIDDOCUMENTO=M10.CIDDOCUMENTO where M08.CIDDOCUMENTODE=32 and M10.CTEXTOEXTRA1=@p0", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
                 End If
                 Dim sCadenaBO As String = ""
                 For j As Integer = 0 To tabla.Rows.Count - 1
@@ -66,16 +66,16 @@ Partial Public Class FrmCos10
                 bSDKIniciado = True
                 For i As Integer = 0 To lstDistribucion.Count - 1
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        sCodProd = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" + lstDistribucion(i).codigo + "'", "S").Trim
+                        sCodProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", lstDistribucion(i).codigo).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
                     Else
-                        sCodProd = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" + lstDistribucion(i).codigo + "'", "S").Trim
+                        sCodProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", lstDistribucion(i).codigo).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
                     End If
 
                     Dim rs As DataTable
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,ciddocum01", "mgw10010", "where CIDDOCUM02=32 and CTEXTOEX01='" & lstDistribucion(i).orden & "' and CIDPRODU01=" & sCodProd, 0).Tables(0)
+                        rs = ClsFuncionesTK.ConsultaParametros("SELECT CIDMOVIM01,ciddocum01 FROM mgw10010 where CIDDOCUM02=32 and CTEXTOEX01=@p0 and CIDPRODU01=" & sCodProd, lstDistribucion(i).orden)
                     Else
-                        rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,ciddocumento", "admMovimientos", "where CIDDOCUMENTODE=32 and CTEXTOEXTRA1='" & lstDistribucion(i).orden & "' and CIDPRODUCTO=" & sCodProd, 0).Tables(0)
+                        rs = ClsFuncionesTK.ConsultaParametros("SELECT CIDMOVIMIENTO,ciddocumento FROM admMovimientos where CIDDOCUMENTODE=32 and CTEXTOEXTRA1=@p0 and CIDPRODUCTO=" & sCodProd, lstDistribucion(i).orden)
                     End If
                     For j As Integer = 0 To rs.Rows.Count - 1
                         sImpreso = iCLSdevuelveDts.DevuelveValor("cimpreso", IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10008", "admDocumentos"), IIf(OdbConnection.sTipoSistema = "AdminPAQ", "WHERE ciddocum01=", "WHERE CIDDOCUMENTO=") & rs(j)(1), "I")
@@ -123,23 +123,22 @@ Partial Public Class FrmCos10
                     If dgvProrrateo.Item(cMP06.Name, i).Value Is Nothing = True Then
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", "I").Trim
+                            sCodigo = If(ClsFuncionesTK.ConsultaParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "0")
                         Else
-                            sCodigo = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(cMP01.Name, i).Value & "'", "I").Trim
+                            sCodigo = If(ClsFuncionesTK.ConsultaParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "0")
                         End If
 
                     Else
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sProd = iCLSdevuelveDts.DevuelveValor("cidprodu01", "mgw10005", "where ccodigop01='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "S").Trim
+                            sProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", Convert.ToString(dgvProrrateo.Item(cMP02.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
                         Else
-                            sProd = iCLSdevuelveDts.DevuelveValor("cidproducto", "admproductos", "where ccodigoproducto='" & dgvProrrateo.Item(cMP02.Name, i).Value & "'", "S").Trim
+                            sProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", Convert.ToString(dgvProrrateo.Item(cMP02.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
                         End If
 
                         Dim sCostoUni As String = CDbl(dgvProrrateo.Item(cFolio.Name, i).Value / CDbl(dgvProrrateo.Item(cMP04.Name, i).Value)) + CDbl(dgvProrrateo.Item(cMP05.Name, i).Value)
-                        Call iClsManttoTablas.operacion("INSERT INTO tblDistribucion(folio,fecha,Ordenpro,idprodu01,idservic,cantidad,costouni,costoord,factor,resultad,composic,distribu,costonue) values(" & _
-                                                        CLng(txtFolio.Text) & "," & sFechaOrden & ",'" & _
-                                                        dgvProrrateo.Item(cMP01.Name, i).Value & "'," & _
+                        ClsFuncionesTK.ConsultaParametros("INSERT INTO tblDistribucion(folio,fecha,Ordenpro,idprodu01,idservic,cantidad,costouni,costoord,factor,resultad,composic,distribu,costonue) values(" & _
+                                                        CLng(txtFolio.Text) & "," & sFechaOrden & ",@p0," & _
                                                         sProd & "," & sCodigo & "," & _
                                                         CDbl(dgvProrrateo.Item(cMP04.Name, i).Value) & "," & _
                                                         CDbl(dgvProrrateo.Item(cMP03.Name, i).Value) & "," & _
@@ -148,15 +147,15 @@ Partial Public Class FrmCos10
                                                         CDbl(dgvProrrateo.Item(cIdMovi.Name, i).Value) & "," & _
                                                         CDbl(dgvProrrateo.Item(idDocumento.Name, i).Value) & "," & _
                                                         CDbl(dgvProrrateo.Item(cFolio.Name, i).Value) & "," & _
-                                                        CDbl(FormatNumber(sCostoUni, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)) & ")")
+                                                        CDbl(FormatNumber(sCostoUni, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)) & ")", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
 
                         iid = CInt(iCLSdevuelveDts.DevuelveValor("top 1 iddistri", "tblDistribucion", "order by iddistri desc", "I"))
 
                         Dim rs As DataTable
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIM01,ciddocum01", "mgw10010", "where CIDDOCUM02=32 and CTEXTOEX01='" & dgvProrrateo.Item(cMP01.Name, i).Value & "' and CIDPRODU01=" & sProd, 0).Tables(0)
+                            rs = ClsFuncionesTK.ConsultaParametros("SELECT CIDMOVIM01,ciddocum01 FROM mgw10010 where CIDDOCUM02=32 and CTEXTOEX01=@p0 and CIDPRODU01=" & sProd, Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
                         Else
-                            rs = iCLSdevuelveDts.DevuelveDTS("CIDMOVIMIENTO,ciddocumento", "admMovimientos", "where CIDDOCUMENTODE=32 and CTEXTOEXTRA1='" & dgvProrrateo.Item(cMP01.Name, i).Value & "' and CIDPRODUCTO=" & sProd, 0).Tables(0)
+                            rs = ClsFuncionesTK.ConsultaParametros("SELECT CIDMOVIMIENTO,ciddocumento FROM admMovimientos where CIDDOCUMENTODE=32 and CTEXTOEXTRA1=@p0 and CIDPRODUCTO=" & sProd, Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
                         End If
                         For j As Integer = 0 To rs.Rows.Count - 1
                             Dim sidentificador As String
@@ -178,15 +177,14 @@ Partial Public Class FrmCos10
 
                             mov = CDbl(sCostoUni) - CDbl(dgvProrrateo.Item(cCostoTotal.Name, i).Value)
 
-                            Call iClsManttoTablas.operacion("INSERT INTO tblmovcostos(ordprod,costo,idprodu01,iddocto,cantidad,idmovim,fecha,concepto,tipo)VALUES('" & _
-                                                            dgvProrrateo.Item(cMP01.Name, i).Value & "'," & _
+                            ClsFuncionesTK.ConsultaParametros("INSERT INTO tblmovcostos(ordprod,costo,idprodu01,iddocto,cantidad,idmovim,fecha,concepto,tipo)VALUES(@p0," & _
                                                             mov & "," & _
                                                             sCodigo & "," & _
                                                             rs(j)(1) & "," & _
                                                             CDbl(dgvProrrateo.Item(cFolio.Name, i).Value) & "," & _
                                                             rs(j)(0) & "," & _
                                                             sFechaOrden & ",'99','" & _
-                                                            iidoctos & "')")
+                                                            iidoctos & "')", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
 
                             Dim idMovCosto As Integer = CInt(iCLSdevuelveDts.DevuelveValor("top 1 idmovcosto", "tblmovcostos", "order by idmovcosto desc", "I"))
 
@@ -200,7 +198,7 @@ Partial Public Class FrmCos10
                                 sCodProd = iCLSdevuelveDts.DevuelveValor("CIDPRODUCTO", "admMovimientos", "WHERE CIDMOVIMIENTO=" & sCodMov, "S").Trim
                             End If
 
-                            Call iClsManttoTablas.operacion("UPDATE tblmovcostos SET costo=" & CDbl(sCostoUni) & " WHERE ordprod='" & dgvProrrateo.Item(cMP01.Name, i).Value & "' and idprodu01=" & sCodProd & " and tipo='MN'")
+                            ClsFuncionesTK.ConsultaParametros("UPDATE tblmovcostos SET costo=" & CDbl(sCostoUni) & " WHERE ordprod=@p0 and idprodu01=" & sCodProd & " and tipo='MN'", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
                         Next
                     End If
 

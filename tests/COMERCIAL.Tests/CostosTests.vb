@@ -1255,4 +1255,17 @@ Public Class CostosTests
         End Try
     End Sub
 
+    ' Regla (FrmCos10, Guardar): un código con apóstrofo (TUBO 1/2') se guarda igual que cualquier otro.
+    <Fact>
+    Public Sub DistribucionDeServiciosConApostrofoEnElCodigo()
+        AbreEmpresaDemo()
+        Try
+            Assert.Equal({"El proceso termino de forma exitosa"}, GuardaDistribucion("TUBO 1/2'"))
+            Assert.Equal(25D, CDec(Sql("SELECT CCOSTOCAPTURADO FROM admMovimientos WHERE CIDMOVIMIENTO = 9790")(0)(0)))
+            Assert.Equal(1, Sql("SELECT 1 FROM tblmovcostos WHERE idmovim = 9790 AND ordprod = '9790D01->OP'").Rows.Count)
+        Finally
+            BorraDistribucion9790()
+        End Try
+    End Sub
+
 End Class

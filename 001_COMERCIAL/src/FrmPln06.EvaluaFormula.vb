@@ -90,6 +90,7 @@ Partial Public Class FrmPln06
     Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         Dim sc As MSScriptControl.ScriptControl = New MSScriptControl.ScriptControl()
         Dim dCantidadRes As Double
+        sc.UseSafeSubset = True
         sc.Language = "VBScript"
 
         For i As Integer = 1 To Me.dgvValorFormula.Rows.Count - 1

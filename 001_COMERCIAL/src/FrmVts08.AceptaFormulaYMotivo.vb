@@ -13,6 +13,7 @@ Partial Public Class FrmVts08
     Private Sub TsbAceptaForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsbAceptaForm.Click
         Call fraEstado()
         Dim oScript As New MSScriptControl.ScriptControl()
+        oScript.UseSafeSubset = True
         oScript.Language = "VBScript"
         ReDim sArrFormula(dgvValorFormula.Rows.Count - 1)
         For fila As Integer = 0 To dgvValorFormula.Rows.Count - 1

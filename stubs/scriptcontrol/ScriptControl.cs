@@ -2,7 +2,7 @@
 // FrmVts08) sets Language = "VBScript" and calls Eval on product-structure formulas whose [x]
 // placeholders are already replaced by numbers, so Eval computes VBScript arithmetic:
 // numbers, + - * / \ ^ Mod, unary sign, parentheses and Round/Int/Fix/Abs/Sqr. UseSafeSubset (set by
-// FrmIng23) is only kept: this evaluator creates no objects at all, so the safe subset always holds.
+// all three) is only kept: this evaluator creates no objects at all, so the safe subset always holds.
 using System;
 using System.Globalization;
 

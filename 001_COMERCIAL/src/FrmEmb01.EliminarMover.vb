@@ -9,7 +9,7 @@ Partial Public Class FrmEmb01
                 If txtEstatus.Text = "1" Then
                     Exit Sub
                 Else
-                    If txtPwd.Text = "admin" Then
+                    If txtPwd.Text <> "" And IClsLlenaControl.AutorizaProceso(txtPwd.Text, 12) <> 2 Then
                         If IClsDevuelveDts.DevuelveValor("Movfinal", "mov_embarque", "WHERE Idmov=" & Me.dgvEmbarques.CurrentRow.Cells(16).Value, "S") = 0 Then
                             ' eliminando un registro de la hoja de embarque
                             MsgBox("La partida selecionada ya fué facturada, no se puede eliminar")

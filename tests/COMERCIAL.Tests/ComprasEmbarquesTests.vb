@@ -458,6 +458,43 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
+    ' Un usuario más en la base general (CompacWAdmin), sin procesos asignados; sin clave se quita.
+    Private Shared Sub GuardaUsuario(id As Integer, Optional clave As String = Nothing)
+        OdbConnection.CreaConnection("CompacWAdmin", OdbConnection.sTipoSistema)
+        Sql("DELETE FROM tbl00001tk WHERE iduser=@p0", id)
+        If clave IsNot Nothing Then Sql("SET IDENTITY_INSERT tbl00001tk ON" & vbCrLf & "INSERT INTO tbl00001tk(iduser, paterno, materno, nombre, clave, acceso, seguridad, autoproces) VALUES (@p0, 'RUIZ', '', 'ANA', @p1, 1, 0, 0)" & vbCrLf & "SET IDENTITY_INSERT tbl00001tk OFF", id, clave)
+        OdbConnection.CreaConnection("adEmpresaDemo", OdbConnection.sTipoSistema)
+    End Sub
+
+    ' Borrar una partida de la hoja (doble clic, "Sí") pide la clave de un usuario guardado: la de otro
+    ' usuario que el administrador (Ruiz'7) pasa; una que nadie tiene, no.
+    <Fact>
+    Public Sub BorrarPartidaPideUnaClaveGuardada()
+        AbreEmpresaDemo()
+        SiembraEmbarque(New Date(2030, 3, 4))
+        GuardaUsuario(9851, "Ruiz'7")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
+                hoja.Show()
+                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                hoja.txtFolio.Text = "9801"
+                Llama(hoja, "despliega")
+                For Each clave As String In {"Ruiz'8", "Ruiz'7"}
+                    avisos.Clear()
+                    hoja.txtPwd.Text = clave
+                    Using si As Timer = ContestaSi(avisos)
+                        Llama(hoja, "dgvEmbarques_CellDoubleClick", hoja, New DataGridViewCellEventArgs(0, 0))
+                    End Using
+                    Assert.True((clave = "Ruiz'8") = avisos.Contains("La clave no es correcta"), clave & ": " & String.Join(" | ", avisos))
+                Next
+            End Using
+        Finally
+            BorraEmbarqueDePrueba()
+            GuardaUsuario(9851)
+        End Try
+    End Sub
+
     ' Imprimir → Reportes (FrmConfiguraRpt) por fechas: la hoja de embarque sale en libro y PDF; su
     ' Total es la suma de sus tres partidas (24 + 12.5 + 7.25).
     <Fact>

@@ -69,10 +69,11 @@ Partial Public Class FrmEmb01
                         Exit Sub
                     End If
                 End If
-                ' Status 1 requires the password before a line from the order can be added.
-                ' Label22 is shown as the prompt.
+                ' Status 1 requires a stored user key that AutorizaProceso does not refuse for
+                ' process 12 (the process txtPwd_KeyPress checks) before a line from the order can
+                ' be added. Label22 is shown as the prompt.
                 If txtEstatus.Text = "1" Then
-                    If txtPwd.Text <> "admin" Or txtPwd.Text = "" Then
+                    If IClsLlenaControl.AutorizaProceso(txtPwd.Text, 12) = 2 Or txtPwd.Text = "" Then
                         MsgBox("Proporcione la contraseña correcta", MsgBoxStyle.Critical)
                         Label22.Visible = True
                         Exit Sub

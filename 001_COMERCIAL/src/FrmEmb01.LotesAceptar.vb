@@ -103,7 +103,7 @@ Partial Public Class FrmEmb01
 
             If txtEstatus.Text = "1" Then
                 statusExistencia = 0
-                If txtPwd.Text <> "<password>" Or txtPwd.Text = "" Then
+                If IClsLlenaControl.AutorizaProceso(txtPwd.Text, 12) = 2 Or txtPwd.Text = "" Then
                     MsgBox("La clave no es correcta")
                     Exit Sub
                 End If

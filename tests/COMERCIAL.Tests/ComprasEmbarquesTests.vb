@@ -814,6 +814,49 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
+    ' En la hoja 9801 ya liberada (estatus 1), agregar una partida del pedido y guardarla piden la clave de
+    ' un usuario guardado: con una que nadie tiene no se agrega; con la de otro usuario (Ruiz'7) se agrega
+    ' y Guardar la deja en la hoja.
+    <Fact>
+    Public Sub HojaLiberadaAgregaYGuardaConUnaClaveGuardada()
+        AbreEmpresaDemo()
+        Dim agregados As List(Of String) = SiembraPedidoAEmbarcar()
+        SiembraEmbarque(New Date(2030, 3, 4))
+        Sql("UPDATE doc_embarque SET Estatus=1 WHERE Folio=@p0", 9801)
+        GuardaUsuario(9851, "Ruiz'7")
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
+                hoja.Show()
+                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                Dim pedidos As DataGridView = CType(Campo(hoja, "dgvDocumento"), DataGridView)
+                pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "9821").Cells(0)
+                Llama(hoja, "dgvDocumento_Click", hoja, EventArgs.Empty)
+                Dim detalle As DataGridView = CType(Campo(hoja, "DgvDetalle"), DataGridView)
+                detalle.CurrentCell = detalle.Rows(0).Cells(1)
+                Llama(hoja, "DgvDetalle_CellClick", hoja, New DataGridViewCellEventArgs(1, 0))
+                ' La hoja liberada, como la deja Ver embarques.
+                hoja.txtFolio.Text = "9801" : hoja.txtEstatus.Text = "1" : Asigna(hoja, "operacion", "modifica")
+                Llama(hoja, "despliega")
+                For Each clave As String In {"Ruiz'8", "Ruiz'7"}
+                    hoja.txtPwd.Text = clave
+                    hoja.txtCantidad.Text = "4.5"
+                    Llama(hoja, "tstAgregar_Click", hoja, EventArgs.Empty)
+                Next
+                Assert.Equal({"Proporcione la contraseña correcta"}, avisos)
+                Assert.Equal(2, CType(Campo(hoja, "dgvEmbarques"), DataGridView).Rows.Count)
+                hoja.TxtCodUni.Text = "9801" : hoja.txtNomUni.Text = "Rabón 9801" : hoja.TxtElabora.Text = "Eva"
+                Llama(hoja, "tstaceptar_Click", hoja, EventArgs.Empty)
+                Assert.Equal({"Proporcione la contraseña correcta"}, avisos)
+                Assert.Equal({4.5, 24.0}, Sql("SELECT cantidad FROM mov_embarque WHERE folio=@p0 ORDER BY cantidad", 9801).Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))).ToArray())
+            End Using
+        Finally
+            BorraPedidoAEmbarcar(agregados)
+            BorraEmbarqueDePrueba()
+            GuardaUsuario(9851)
+        End Try
+    End Sub
+
     ' Hoja de Embarques desde el menú, con la hoja 9831 cargada: marcar Mover en sus dos partidas (el
     ' clic en la casilla) deja Mover unidad cambiar la unidad de la hoja; luego, con sólo la segunda
     ' marcada, Mover a un folio ya existente pasa esa partida (por su idemb) al folio abierto que se

@@ -81,9 +81,9 @@ Partial Public Class FrmVts08
                                 End If
 
                                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & txtFolio.Text & "," & DgvPedidos.Item(CidMov.Index, i).Value & "," & FechaEx.ToString("{^yyyy/MM/dd}") & ",0," & FechaEx.ToString("{^yyyy/MM/dd}") & ",0,.F.)")
+                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(@p0," & DgvPedidos.Item(CidMov.Index, i).Value & "," & FechaEx.ToString("{^yyyy/MM/dd}") & ",0," & FechaEx.ToString("{^yyyy/MM/dd}") & ",0,.F.)", Val(txtFolio.Text))
                                 Else
-                                    IClsManttoTablas.operacion("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(" & txtFolio.Text & "," & DgvPedidos.Item(CidMov.Index, i).Value & ",'" & FechaEx.ToString("yyyyMMdd") & "',0,'" & FechaEx.ToString("yyyyMMdd") & "',0,0)")
+                                    ClsFuncionesTK.ConsultaParametros("INSERT INTO fecha_cliente(Cfolio,Cidmovim01,Cfechaex01,Nummovfc,Fechaplan,Movplan,Tipo)values(@p0," & DgvPedidos.Item(CidMov.Index, i).Value & ",'" & FechaEx.ToString("yyyyMMdd") & "',0,'" & FechaEx.ToString("yyyyMMdd") & "',0,0)", Val(txtFolio.Text))
                                 End If
                             End If
                         End If
@@ -140,9 +140,11 @@ Partial Public Class FrmVts08
                         End If
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & IClsDevuelveDts.DevuelveValor("Ciddocum01", "MGW10008", "WHERE Cfolio=" & txtFolio.Text & " And cidconce01=2 and cseriedo01='" & Txtserie.Text & "'", "S"))
+                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Ciddocum01 FROM MGW10008 WHERE Cfolio=@p0 And cidconce01=2 and cseriedo01=@p1", Val(txtFolio.Text), Txtserie.Text)
+                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
                         Else
-                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & IClsDevuelveDts.DevuelveValor("CIDDOCUMENTO", "admDocumentos", "WHERE Cfolio=" & txtFolio.Text & " And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO='" & Txtserie.Text & "'", "S"))
+                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT CIDDOCUMENTO FROM admDocumentos WHERE Cfolio=@p0 And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO=@p1", Val(txtFolio.Text), Txtserie.Text)
+                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
                         End If
 
                         MsgBox("El cliente ha excedido su límite de crédito", 64 + CInt(32 + 1), Nothing)
@@ -165,7 +167,7 @@ Partial Public Class FrmVts08
                                 If DgvPedidos.Item(1, i).Value <> "" Then
                                     Dim NoEstrCte As String = IClsDevuelveDts.DevuelveValor("idprodu01", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10005", "admProductos") & " M5 on EP.idprodu01=M5." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDPRODU01", "CIDPRODUCTO"), "WHERE " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01", "CCODIGOPRODUCTO") & "='" & TextoSql(DgvPedidos.Item(Ccodigo.Index, i).Value) & "' AND " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CTIPOPRO01", "CTIPOPRODUCTO") & "=1  and padre='0'", "S")
                                     If NoEstrCte <> "NULL" Then 'Envia a Listas de materiales
-                                        If IClsDevuelveDts.DevuelveValor("cfolio", "seguimiento", "where cfolio=" & txtFolio.Text & " and tipodoc='P' and SERIE='" & Txtserie.Text & "' and PARTIDA=" & i + 1, "S") = "NULL" Then
+                                        If ClsFuncionesTK.ConsultaParametros("SELECT cfolio FROM seguimiento where cfolio=@p0 and tipodoc='P' and SERIE=@p1 and PARTIDA=" & i + 1, Val(txtFolio.Text), Txtserie.Text).Rows.Count = 0 Then
                                             seguimientos(19, "0", i + 1)
                                             Dim CodProdCte As String = DgvPedidos.Item(Ccodigo.Index, i).Value.ToString.Trim
                                             Dim DescProd As String = DgvPedidos.Item(Cnombre.Index, i).Value.ToString.Trim
@@ -219,18 +221,19 @@ Partial Public Class FrmVts08
                         If MsgF2 <> "" Then
                             MsgBox(MsgF2, MsgBoxStyle.OkOnly, Nothing)
                         Else
-                            If IClsDevuelveDts.DevuelveValor("estado", "seguimiento", "where cfolio=" & txtFolio.Text & " and tipodoc='P'and serie='" & Txtserie.Text & "'", "I") = 1 Then
+                            Dim dtEdo As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT estado FROM seguimiento where cfolio=@p0 and tipodoc='P'and serie=@p1", Val(txtFolio.Text), Txtserie.Text)
+                            If dtEdo.Rows.Count > 0 AndAlso Val(dtEdo.Rows(0)(0).ToString) = 1 Then
                                 If MsgBox("El pedido se encuentra en estado Suspendido, deseas enviar a Producir", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Nothing) = MsgBoxResult.Yes Then
                                     Dim datfechap As Date = dtpFechaPed.Value
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                                        IClsManttoTablas.operacion("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha=" & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio=" & txtFolio.Text & " and tipodoc='P' and serie='" & Txtserie.Text & "'")
+                                        ClsFuncionesTK.ConsultaParametros("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha=" & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & " WHERE cfolio=@p0 and tipodoc='P' and serie=@p1", Val(txtFolio.Text), Txtserie.Text)
                                         For i As Integer = 0 To DgvPedidos.Rows.Count - 2
-                                            IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & txtFolio.Text & ",20,'Lista de Materiales',.T.,.T.,0," & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P','" & Txtserie.Text & "'," & i + 1 & ")")
+                                            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(@p0,20,'Lista de Materiales',.T.,.T.,0," & datfechap.ToString("{^yyyy/MM/dd HH:mm:ss}") & ",'P',@p1," & i + 1 & ")", Val(txtFolio.Text), Txtserie.Text)
                                         Next
                                     Else
-                                        IClsManttoTablas.operacion("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha='" & datfechap.ToString("yyyyMMdd HH:mm:ss") & "' WHERE cfolio=" & txtFolio.Text & " and tipodoc='P' and serie='" & Txtserie.Text & "'")
+                                        ClsFuncionesTK.ConsultaParametros("UPDATE seguimiento set estado=20,depto='Lista de Materiales',fecha='" & datfechap.ToString("yyyyMMdd HH:mm:ss") & "' WHERE cfolio=@p0 and tipodoc='P' and serie=@p1", Val(txtFolio.Text), Txtserie.Text)
                                         For i As Integer = 0 To DgvPedidos.Rows.Count - 2
-                                            IClsManttoTablas.operacion("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(" & txtFolio.Text & ",20,'Lista de Materiales',1,1,0,'" & datfechap.ToString("yyyyMMdd HH:mm:ss") & "','P','" & Txtserie.Text & "', " & i + 1 & ")")
+                                            ClsFuncionesTK.ConsultaParametros("INSERT INTO Seguimientolog(cFolio,Estado,Depto,Etiquetas,Agrupa_lot,Observacio,Fecha,tipodoc,serie,partida)values(@p0,20,'Lista de Materiales',1,1,0,'" & datfechap.ToString("yyyyMMdd HH:mm:ss") & "','P',@p1, " & i + 1 & ")", Val(txtFolio.Text), Txtserie.Text)
                                         Next
                                     End If
 
@@ -242,15 +245,17 @@ Partial Public Class FrmVts08
                         End If
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & IClsDevuelveDts.DevuelveValor("Ciddocum01", "MGW10008", "WHERE Cfolio=" & txtFolio.Text & " And cidconce01=2 and cseriedo01='" & Txtserie.Text & "'", "S"))
+                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Ciddocum01 FROM MGW10008 WHERE Cfolio=@p0 And cidconce01=2 and cseriedo01=@p1", Val(txtFolio.Text), Txtserie.Text)
+                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
                         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & IClsDevuelveDts.DevuelveValor("Ciddocumento", "admDocumentos", "WHERE Cfolio=" & txtFolio.Text & " And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO='" & Txtserie.Text & "'", "S"))
+                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Ciddocumento FROM admDocumentos WHERE Cfolio=@p0 And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO=@p1", Val(txtFolio.Text), Txtserie.Text)
+                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
                         End If
                     End If
 
 
                     Dim dtsEstado As DataTable
-                    dtsEstado = IClsDevuelveDts.DevuelveDTS("E.Clave,S.Estado,S.Etiquetas,S.Agrupa_lot,S.Observacio", "tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado ", "WHERE Cfolio=" & txtFolio.Text & "AND E.ctipodoc=10 and tipodoc='P' and S.serie='" & Txtserie.Text & "' and partida=1", 40).Tables(0)
+                    dtsEstado = ClsFuncionesTK.ConsultaParametros("SELECT E.Clave,S.Estado,S.Etiquetas,S.Agrupa_lot,S.Observacio FROM tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado WHERE Cfolio=@p0 AND E.ctipodoc=10 and tipodoc='P' and S.serie=@p1 and partida=1", Val(txtFolio.Text), Txtserie.Text)
                     If dtsEstado.Rows.Count > 0 Then
                         LblEdo.Text = Trim(dtsEstado.Rows(0)(0))
                         If LblEdo.Text = "NULL" Then

@@ -810,6 +810,34 @@ Public Class VentasTests
         End Try
     End Sub
 
+    ' Pedidos (FrmVts08, instancia sin diseño), Producir con la contraseña del usuario en un pedido de serie
+    ' "O'" (partida 1 en explosión): sin otro error, el pedido pierde la marca de crédito (CIMPORTEEXTRA1) y
+    ' muestra su estado.
+    <Fact>
+    Public Sub ProducirUnPedidoConApostrofoEnLaSerie()
+        AbreEmpresaDemo()
+        SiembraPedido(9437)
+        Sql("UPDATE admDocumentos SET CSERIEDOCUMENTO=@p1, CIMPORTEEXTRA1=1 WHERE CIDDOCUMENTO=@p0", 9437, "O'")
+        Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (@p0, 1, 'Ventas', 'P', @p1, 1, 0)", 9437, "O'")
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno("txtFolio", "Txtserie", "TxtCodigo", "txtPwd", "TxtNombre", "LblInfo", "picMensajes", "LblEdo", "Ccodigo", "Cnombre", "CidMov", "Cfechaext", "Ccantidad")
+            Asigna(frm, "ICLSLlenaControl", New CLSLlenaControl)
+            Asigna(frm, "IClsAutomatizacionOffice", New ClsAutomatizacionOffice)
+            Asigna(frm, "claveUser", "admin")
+            frm.txtFolio.Text = "9437" : frm.Txtserie.Text = "O'" : frm.TxtCodigo.Text = "C001" : frm.txtPwd.Text = "admin"
+            frm.DgvPedidos = New DataGridView
+            frm.DgvPedidos.Columns.AddRange(frm.Ccodigo, frm.Cnombre, frm.CidMov, frm.Cfechaext, frm.Ccantidad)
+            frm.DgvPedidos.Rows.Add("PT001", "PRODUCTO TERMINADO UNO", "9437", Today.AddDays(10), "10")
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Llama(frm, "tsbProd_Click", frm, EventArgs.Empty)
+            End Using
+            Assert.True(CInt(Sql("SELECT CIMPORTEEXTRA1 FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9437).Rows(0)(0)) = 0 AndAlso frm.LblEdo.Text = "EN EXPLOSION", String.Join(" | ", avisos))
+        Finally
+            BorraPedido(9437)
+        End Try
+    End Sub
+
     ' Pedidos (FrmVts08, instancia sin diseño), al mandar a producir un pedido de cliente de stock con 3
     ' días requeridos (configuración 14): un renglón sin fecha de cliente seguido de uno con fecha a 30
     ' días se avisa y detiene el envío (fechacli = 1).

@@ -1126,4 +1126,47 @@ Public Class AlmacenTests
             borra()
         End Try
     End Sub
+
+    ' FrmApt01 (no se arma en Mono: instancia sin diseño con sus controles), Devoluciones, Agregar: el
+    ' renglón de PT001 de la orden 9486E01->OP lleva el id (9486) de su unidad, de nombre PZA 1/2'.
+    <Fact>
+    Public Sub DevolucionAgregaElRenglonConUnaUnidadConApostrofo()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM planea_produccion WHERE orden=@p0", 9486)
+                        Sql("DELETE FROM admUnidadesMedidaPeso WHERE CIDUNIDAD=@p0", 9486)
+                    End Sub
+        borra()
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, cantidad, proceso) VALUES (@p0, 'E01', 'OP', '', '0', 'PT001', 1, 5, 'P94')", 9486)
+        Sql("INSERT INTO admUnidadesMedidaPeso (CIDUNIDAD, CABREVIATURA, CNOMBREUNIDAD) VALUES (@p0, 'PM', @p1)", 9486, "PZA 1/2'")
+        Dim movimiento As String = COMERCIAL.OdbConnection.tipoMovimiento
+        COMERCIAL.OdbConnection.tipoMovimiento = "Devolucion"
+        Try
+            Dim frm As COMERCIAL.FrmApt01 = SinDiseno(Of COMERCIAL.FrmApt01)()
+            Asigna(frm, "iclsDevuelveDts", New COMERCIAL.CLSdevuelveDts)
+            Asigna(frm, "iclsLlenaControl", New COMERCIAL.CLSLlenaControl)
+            Asigna(frm, "iClsFuncionesTK", New COMERCIAL.ClsFuncionesTK)
+            Asigna(frm, "idprod", "1") : Asigna(frm, "identif", "0") : Asigna(frm, "sProces", "P94")
+            Dim textos As New Dictionary(Of String, String) From {{"TxtProd", "PT001"}, {"TxtAlm", "1"}, {"MkTCant", "1"}, {"CmbOrdPro", "9486E01->OP"}, {"txtOrdProd", "9486E01->OP"},
+                {"txtCant", "1"}, {"txtExis", "5"}, {"txtCantRes", "5"}, {"txtCosto", "0"}, {"txtDescrip", "PT001->PRODUCTO TERMINADO UNO"}, {"txtSerie", ""}, {"MaskedTextBox1", "PZA 1/2'"}}
+            For Each nombre In textos.Keys.Concat({"LblInfo", "PicMsg", "DgvEntradas", "tsbGuardar"})
+                Dim p As PropertyInfo = GetType(COMERCIAL.FrmApt01).GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+                p.SetValue(frm, Activator.CreateInstance(p.PropertyType))
+                If textos.ContainsKey(nombre) Then CType(p.GetValue(frm), Control).Text = textos(nombre)
+            Next
+            Dim grid As DataGridView = CType(Campo(frm, "DgvEntradas"), DataGridView)
+            grid.AllowUserToAddRows = False
+            For c As Integer = 0 To 19
+                grid.Columns.Add("c" & c, "")
+            Next
+            Dim avisos As New List(Of String)
+            Using CierraAvisos(avisos)
+                Llama(frm, "agregar", CByte(0))
+            End Using
+            Assert.True(grid.Rows.Count = 1 AndAlso CStr(grid.Rows(0).Cells(7).Value) = "9486", String.Join(" | ", avisos))
+        Finally
+            COMERCIAL.OdbConnection.tipoMovimiento = movimiento
+            borra()
+        End Try
+    End Sub
 End Class

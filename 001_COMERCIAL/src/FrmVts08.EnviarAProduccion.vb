@@ -89,7 +89,7 @@ Partial Public Class FrmVts08
                         End If
                     Next
 
-                    If verificaCredito() = 0 Then
+                    If verificaCredito() = 1 Then
                         Dim Resp As Byte = 0
                         Dim Msg As String = "El pedido: " & txtFolio.Text & " no se mando a producir, debido a que " & vbCr & "el cliente: " & TxtNombre.Text & vbCr & "a excedido su límite de crédito "
 

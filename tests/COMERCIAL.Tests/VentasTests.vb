@@ -811,16 +811,17 @@ Public Class VentasTests
     End Sub
 
     ' Pedidos (FrmVts08, instancia sin diseño), Producir con la contraseña del usuario en un pedido de serie
-    ' "O'" (partida 1 en explosión): sin otro error, el pedido pierde la marca de crédito (CIMPORTEEXTRA1) y
-    ' muestra su estado.
+    ' "O'" (partida 1 en explosión) de un cliente dentro de su crédito: con "Sí" a la pregunta el pedido pasa a
+    ' Lista de Materiales (estado 20), sin aviso de crédito, y pierde la marca de crédito (CIMPORTEEXTRA1).
     <Fact>
     Public Sub ProducirUnPedidoConApostrofoEnLaSerie()
         AbreEmpresaDemo()
         SiembraPedido(9437)
         Sql("UPDATE admDocumentos SET CSERIEDOCUMENTO=@p1, CIMPORTEEXTRA1=1 WHERE CIDDOCUMENTO=@p0", 9437, "O'")
         Sql("INSERT INTO seguimiento (cfolio, estado, depto, tipodoc, serie, partida, explo) VALUES (@p0, 1, 'Ventas', 'P', @p1, 1, 0)", 9437, "O'")
+        Sql("INSERT INTO estruc_producto (padre, codigo, idprodu01) VALUES ('0', 'E9437', 1)")
         Try
-            Dim frm As FrmVts08 = Vts08SinDiseno("txtFolio", "Txtserie", "TxtCodigo", "txtPwd", "TxtNombre", "LblInfo", "picMensajes", "LblEdo", "Ccodigo", "Cnombre", "CidMov", "Cfechaext", "Ccantidad")
+            Dim frm As FrmVts08 = Vts08SinDiseno("txtFolio", "Txtserie", "TxtCodigo", "txtPwd", "TxtNombre", "LblInfo", "picMensajes", "LblEdo", "dtpFechaPed", "Ccodigo", "Cnombre", "CidMov", "Cfechaext", "Ccantidad")
             Asigna(frm, "ICLSLlenaControl", New CLSLlenaControl)
             Asigna(frm, "IClsAutomatizacionOffice", New ClsAutomatizacionOffice)
             Asigna(frm, "claveUser", "admin")
@@ -829,11 +830,13 @@ Public Class VentasTests
             frm.DgvPedidos.Columns.AddRange(frm.Ccodigo, frm.Cnombre, frm.CidMov, frm.Cfechaext, frm.Ccantidad)
             frm.DgvPedidos.Rows.Add("PT001", "PRODUCTO TERMINADO UNO", "9437", Today.AddDays(10), "10")
             Dim avisos As New List(Of String)
-            Using CierraAvisos(avisos)
+            Using si As Timer = ContestaSi(avisos), t As Timer = CierraAvisos(avisos)
                 Llama(frm, "tsbProd_Click", frm, EventArgs.Empty)
             End Using
-            Assert.True(CInt(Sql("SELECT CIMPORTEEXTRA1 FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9437).Rows(0)(0)) = 0 AndAlso frm.LblEdo.Text = "EN EXPLOSION", String.Join(" | ", avisos))
+            Assert.True(CInt(Sql("SELECT CIMPORTEEXTRA1 FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9437).Rows(0)(0)) = 0 AndAlso
+                        CInt(Sql("SELECT estado FROM seguimiento WHERE cfolio=@p0 AND serie=@p1", 9437, "O'").Rows(0)(0)) = 20, String.Join(" | ", avisos))
         Finally
+            Sql("DELETE FROM estruc_producto WHERE codigo = 'E9437'")
             BorraPedido(9437)
         End Try
     End Sub

@@ -152,6 +152,17 @@ Public Class CLSdevuelveDts
         Return valor
     End Function
 
+    ''' <summary>
+    ''' DevuelveValor for a whole SELECT whose values go as parameters @p0, @p1… (ConsultaParametros):
+    ''' the first column of the first row, trimmed; "NULL" (opcion "S") or "0" (opcion "I") when there
+    ''' is no row, or on the SQL path when the value is empty.
+    ''' </summary>
+    Public Function DevuelveValorParametros(ByVal sql As String, ByVal opcion As String, ByVal ParamArray valores() As Object) As String
+        Dim Resul As System.Data.DataTable = ClsFuncionesTK.ConsultaParametros(sql, valores)
+        If Resul.Rows.Count > 0 AndAlso (OdbConnection.sTipoSistema = "AdminPAQ" OrElse Resul.Rows(0).Item(0).ToString <> "") Then Return Trim(Resul.Rows(0).Item(0).ToString)
+        Return If(opcion = "I", "0", "NULL")
+    End Function
+
     Public Function RevBloqueo(ByVal tabla As String, ByVal condicion As String) As Boolean
         Dim bloqueo As Boolean = FALSO
         If CBool(DevuelveValor(" LOCK() as bloqueo ", tabla, condicion)) Then

@@ -66,14 +66,14 @@ Partial Public Class FrmAmp01
             TxtFecha.Text = FormatDateTime(dtpfechaMov.Value, DateFormat.ShortDate)
             If Me.sMovimiento = "Salida" Then
                 For i = 0 To DgvComponente.Rows.Count - 1
-                    Dim idecu As Double = ValorConsulta("SELECT factconv FROM unidad_conversion WHERE Codigop=@p0", DgvComponente.Item(0, i).Value, "I")
-                    Dim iIdProducto As String = ValorConsulta(IIf(sTipoSistema = "AdminPAQ", "SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", "SELECT cidproducto FROM admproductos where ccodigoproducto=@p0"), DgvComponente.Item(1, i).Value, "I")
-                    Dim idalma As String = ValorConsulta(IIf(sTipoSistema = "AdminPAQ", "SELECT cidalmacen FROM mgw10003 WHERE ccodigoa01=@p0", "SELECT cidalmacen FROM admAlmacenes where CCODIGOALMACEN=@p0"), DgvComponente.Item(2, i).Value, "I")
+                    Dim idecu As Double = iclsDevuelveDts.DevuelveValorParametros("SELECT factconv FROM unidad_conversion WHERE Codigop=@p0", "I", Convert.ToString(DgvComponente.Item(0, i).Value))
+                    Dim iIdProducto As String = iclsDevuelveDts.DevuelveValorParametros(IIf(sTipoSistema = "AdminPAQ", "SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", "SELECT cidproducto FROM admproductos where ccodigoproducto=@p0"), "I", Convert.ToString(DgvComponente.Item(1, i).Value))
+                    Dim idalma As String = iclsDevuelveDts.DevuelveValorParametros(IIf(sTipoSistema = "AdminPAQ", "SELECT cidalmacen FROM mgw10003 WHERE ccodigoa01=@p0", "SELECT cidalmacen FROM admAlmacenes where CCODIGOALMACEN=@p0"), "I", Convert.ToString(DgvComponente.Item(2, i).Value))
 
                     If sTipoSistema = "AdminPAQ" Then
                         DgvComponente.Item(5, i).Value = FormatNumber(iclsDevuelveDts.DevuelveValor("sum(IIF(cAfectae01=1,cUnidades,IIF(cAfectae01=2,0-cUnidades,0)))", "mgw10010",
                                                                                                  "where cIdProdu01=" & iIdProducto & " And (CAFECTAD02 = 1) and cfecha<={^" & dtpfechaMov.Value.ToString("yyyy/MM/dd") & "} and cidalmacen=" & idalma, "I"), iDecimalesUnidades)
-                        If DgvComponente.Item(0, i).Value <> ValorConsulta("SELECT cabrevia01 FROM MGW10005 M05 inner join MGW10026 M26 on M05.CIDUNIDA01=M26.CIDUNIDAD where CCODIGOP01=@p0", DgvComponente.Item(1, i).Value, "S") Then
+                        If DgvComponente.Item(0, i).Value <> iclsDevuelveDts.DevuelveValorParametros("SELECT cabrevia01 FROM MGW10005 M05 inner join MGW10026 M26 on M05.CIDUNIDA01=M26.CIDUNIDAD where CCODIGOP01=@p0", "S", Convert.ToString(DgvComponente.Item(1, i).Value)) Then
                             If idecu <> 0 Then
                                 DgvComponente.Item(12, i).Value = FormatNumber(CDbl(DgvComponente.Item(13, i).Value) / idecu, iDecimal)
                             End If
@@ -81,7 +81,7 @@ Partial Public Class FrmAmp01
                     Else
                         DgvComponente.Item(5, i).Value = FormatNumber(iclsDevuelveDts.DevuelveValor("sum( case when cAfectaExistencia=1 then cUnidades when cAfectaExistencia=2 then 0-cUnidades else 0 end )", "admMovimientos",
                                  "where cIdProducto=" & iIdProducto & " And (cAfectadoInventario = 1) and cfecha<='" & dtpfechaMov.Value.ToString("yyyyMMdd") & "' and cidalmacen=" & idalma, "I"), iDecimalesUnidades)
-                        If DgvComponente.Item(4, i).Value <> ValorConsulta("SELECT CABREVIATURA FROM admProductos M05 inner join admUnidadesMedidaPeso M26 on M05.CIDUNIDADBASE=M26.CIDUNIDAD where CCODIGOPRODUCTO=@p0", DgvComponente.Item(0, i).Value, "S") Then
+                        If DgvComponente.Item(4, i).Value <> iclsDevuelveDts.DevuelveValorParametros("SELECT CABREVIATURA FROM admProductos M05 inner join admUnidadesMedidaPeso M26 on M05.CIDUNIDADBASE=M26.CIDUNIDAD where CCODIGOPRODUCTO=@p0", "S", Convert.ToString(DgvComponente.Item(0, i).Value)) Then
 
                             If idecu <> 0 Then
                                 DgvComponente.Item(7, i).Value = FormatNumber(CDbl(DgvComponente.Item(6, i).Value) / idecu, iDecimal)
@@ -103,13 +103,13 @@ Partial Public Class FrmAmp01
             Dim mensaje As String
             mensaje = ""
             For ren = 0 To DgvEntradas.Rows.Count - 1
-                Dim iIdProductoT As String = ValorConsulta(IIf(sTipoSistema = "AdminPAQ", "SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", "SELECT cidproducto FROM admproductos where ccodigoproducto=@p0"), DgvEntradas.Item(0, ren).Value, "I")
-                Dim idalmaT As String = ValorConsulta(IIf(sTipoSistema = "AdminPAQ", "SELECT cidalmacen FROM mgw10003 WHERE ccodigoa01=@p0", "SELECT cidalmacen FROM admAlmacenes where CCODIGOALMACEN=@p0"), DgvEntradas.Item(7, ren).Value, "I")
+                Dim iIdProductoT As String = iclsDevuelveDts.DevuelveValorParametros(IIf(sTipoSistema = "AdminPAQ", "SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", "SELECT cidproducto FROM admproductos where ccodigoproducto=@p0"), "I", Convert.ToString(DgvEntradas.Item(0, ren).Value))
+                Dim idalmaT As String = iclsDevuelveDts.DevuelveValorParametros(IIf(sTipoSistema = "AdminPAQ", "SELECT cidalmacen FROM mgw10003 WHERE ccodigoa01=@p0", "SELECT cidalmacen FROM admAlmacenes where CCODIGOALMACEN=@p0"), "I", Convert.ToString(DgvEntradas.Item(7, ren).Value))
 
                 If sTipoSistema = "AdminPAQ" Then
-                    sTipoCapa = ValorConsulta("SELECT ccontrol01 FROM mgw10005 where ccodigop01=@p0", DgvEntradas.Item(0, ren).Value, "I")
+                    sTipoCapa = iclsDevuelveDts.DevuelveValorParametros("SELECT ccontrol01 FROM mgw10005 where ccodigop01=@p0", "I", Convert.ToString(DgvEntradas.Item(0, ren).Value))
                 Else
-                    sTipoCapa = ValorConsulta("SELECT CCONTROLEXISTENCIA FROM admProductos where CCODIGOPRODUCTO=@p0", DgvEntradas.Item(0, ren).Value, "I")
+                    sTipoCapa = iclsDevuelveDts.DevuelveValorParametros("SELECT CCONTROLEXISTENCIA FROM admProductos where CCODIGOPRODUCTO=@p0", "I", Convert.ToString(DgvEntradas.Item(0, ren).Value))
                 End If
                 Dim idcapa As Integer = 0
                 Dim uexist As Double
@@ -164,16 +164,6 @@ Partial Public Class FrmAmp01
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-
-    ''' <summary>
-    ''' Como DevuelveValor, con el valor de la celda como parámetro @p0 de la consulta: el primer valor
-    ''' sin espacios, o "0" (opción "I") / "NULL" (opción "S") si no hay renglón o viene vacío.
-    ''' </summary>
-    Private Function ValorConsulta(ByVal sql As String, ByVal valor As Object, ByVal opcion As String) As String
-        Dim dt As DataTable = ClsFuncionesTK.ConsultaParametros(sql, Convert.ToString(valor))
-        If dt.Rows.Count > 0 AndAlso dt.Rows(0)(0).ToString <> "" Then Return Trim(dt.Rows(0)(0).ToString)
-        Return If(opcion = "I", "0", "NULL")
-    End Function
 
 
     Private Sub dgvCapaMulti_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvCapaMulti.CellClick

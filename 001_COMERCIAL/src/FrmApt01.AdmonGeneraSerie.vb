@@ -11,8 +11,7 @@ Partial Public Class FrmApt01
                 PicMsg.Focus()
             Else
                 Dim Unidad As String
-                Dim dtUnidad As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Cidunidad FROM Mgw10026 WHERE Cnombreu01 = @p0", MaskedTextBox1.Text)
-                Unidad = If(dtUnidad.Rows.Count > 0, Trim(dtUnidad.Rows(0)(0).ToString), "NULL")
+                Unidad = iclsDevuelveDts.DevuelveValorParametros("SELECT Cidunidad FROM Mgw10026 WHERE Cnombreu01 = @p0", "S", MaskedTextBox1.Text)
                 dgvEntradas2.Rows.Add(TxtProd.Text, txtDescrip.Text, cmbAlmAdmon.SelectedValue, FormatNumber(txtAdmincant.Text, 2), CmbOrdPro.Text.Trim, idprod, idAlmacen, Unidad, identif, movExtra)
                 tsbGuardar.Enabled = True
             End If

@@ -449,14 +449,11 @@ Partial Public Class FrmApt01
 
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            Dim dtUnidad As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Cidunidad FROM Mgw10026 WHERE Cnombreu01 = @p0", MaskedTextBox1.Text)
-                            DgvEntradas.Rows(cont).Cells(7).Value = If(dtUnidad.Rows.Count > 0, Trim(dtUnidad.Rows(0)(0).ToString), "NULL")
+                            DgvEntradas.Rows(cont).Cells(7).Value = iclsDevuelveDts.DevuelveValorParametros("SELECT Cidunidad FROM Mgw10026 WHERE Cnombreu01 = @p0", "S", MaskedTextBox1.Text)
                         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                            Dim dtUnidad As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT CIDUNIDAD FROM admUnidadesMedidaPeso WHERE CNOMBREUNIDAD = @p0", MaskedTextBox1.Text)
-                            DgvEntradas.Rows(cont).Cells(7).Value = If(dtUnidad.Rows.Count > 0 AndAlso dtUnidad.Rows(0)(0).ToString <> "", Trim(dtUnidad.Rows(0)(0).ToString), "NULL")
+                            DgvEntradas.Rows(cont).Cells(7).Value = iclsDevuelveDts.DevuelveValorParametros("SELECT CIDUNIDAD FROM admUnidadesMedidaPeso WHERE CNOMBREUNIDAD = @p0", "S", MaskedTextBox1.Text)
                         Else
-                            Dim dtUnidad As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT top 1 engRefCombo.ComboID FROM planea_produccion INNER JOIN orgProduct ON planea_produccion.idprodu01 = orgProduct.ProductID inner join engRefCombo on orgProduct.Unit = engRefCombo.ItemValue WHERE orgProduct.Unit = @p0", MaskedTextBox1.Text)
-                            DgvEntradas.Rows(cont).Cells(7).Value = If(dtUnidad.Rows.Count > 0 AndAlso dtUnidad.Rows(0)(0).ToString <> "", Trim(dtUnidad.Rows(0)(0).ToString), "NULL")
+                            DgvEntradas.Rows(cont).Cells(7).Value = iclsDevuelveDts.DevuelveValorParametros("SELECT top 1 engRefCombo.ComboID FROM planea_produccion INNER JOIN orgProduct ON planea_produccion.idprodu01 = orgProduct.ProductID inner join engRefCombo on orgProduct.Unit = engRefCombo.ItemValue WHERE orgProduct.Unit = @p0", "S", MaskedTextBox1.Text)
 
 
                         End If

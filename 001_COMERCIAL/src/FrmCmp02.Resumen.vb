@@ -8,9 +8,9 @@ Partial Public Class FrmCmp02
             Dim sIdAlmacen = Nothing
 
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                sIdAlmacen = If(ClsFuncionesTK.ConsultaParametros("SELECT cidalmacen FROM mgw10003 WHERE cnombrea01=@p0", cmbAlmacen.Text).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
+                sIdAlmacen = ICLSdevuelveDTS.DevuelveValorParametros("SELECT cidalmacen FROM mgw10003 WHERE cnombrea01=@p0", "S", cmbAlmacen.Text)
             Else
-                sIdAlmacen = If(ClsFuncionesTK.ConsultaParametros("SELECT cidalmacen FROM admalmacenes WHERE cnombrealmacen=@p0", cmbAlmacen.Text).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
+                sIdAlmacen = ICLSdevuelveDTS.DevuelveValorParametros("SELECT cidalmacen FROM admalmacenes WHERE cnombrealmacen=@p0", "S", cmbAlmacen.Text)
             End If
             dgvResumen.ClearSelection()
             dgvResumen.Rows.Clear()

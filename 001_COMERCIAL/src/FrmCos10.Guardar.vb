@@ -66,9 +66,9 @@ Partial Public Class FrmCos10
                 bSDKIniciado = True
                 For i As Integer = 0 To lstDistribucion.Count - 1
                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                        sCodProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", lstDistribucion(i).codigo).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
+                        sCodProd = iCLSdevuelveDts.DevuelveValorParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", "S", lstDistribucion(i).codigo)
                     Else
-                        sCodProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", lstDistribucion(i).codigo).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
+                        sCodProd = iCLSdevuelveDts.DevuelveValorParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", "S", lstDistribucion(i).codigo)
                     End If
 
                     Dim rs As DataTable
@@ -123,17 +123,17 @@ Partial Public Class FrmCos10
                     If dgvProrrateo.Item(cMP06.Name, i).Value Is Nothing = True Then
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sCodigo = If(ClsFuncionesTK.ConsultaParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "0")
+                            sCodigo = iCLSdevuelveDts.DevuelveValorParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", "I", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
                         Else
-                            sCodigo = If(ClsFuncionesTK.ConsultaParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "0")
+                            sCodigo = iCLSdevuelveDts.DevuelveValorParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", "I", Convert.ToString(dgvProrrateo.Item(cMP01.Name, i).Value))
                         End If
 
                     Else
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", Convert.ToString(dgvProrrateo.Item(cMP02.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
+                            sProd = iCLSdevuelveDts.DevuelveValorParametros("SELECT cidprodu01 FROM mgw10005 where ccodigop01=@p0", "S", Convert.ToString(dgvProrrateo.Item(cMP02.Name, i).Value))
                         Else
-                            sProd = If(ClsFuncionesTK.ConsultaParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", Convert.ToString(dgvProrrateo.Item(cMP02.Name, i).Value)).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).FirstOrDefault, "NULL")
+                            sProd = iCLSdevuelveDts.DevuelveValorParametros("SELECT cidproducto FROM admproductos where ccodigoproducto=@p0", "S", Convert.ToString(dgvProrrateo.Item(cMP02.Name, i).Value))
                         End If
 
                         Dim sCostoUni As String = CDbl(dgvProrrateo.Item(cFolio.Name, i).Value / CDbl(dgvProrrateo.Item(cMP04.Name, i).Value)) + CDbl(dgvProrrateo.Item(cMP05.Name, i).Value)

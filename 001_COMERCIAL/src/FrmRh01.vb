@@ -104,7 +104,7 @@ Public Class FrmRh01
     Private Sub CargarTurnos()
         Try
             Dim CmaquinaT As String = ""
-            CmaquinaT = Trim(ClsFuncionesTK.ConsultaParametros("SELECT idturno FROM grupos WHERE maquina = @p0", Trim(txtCodigoM.Text)).AsEnumerable().Select(Function(f) f(0).ToString).FirstOrDefault())
+            CmaquinaT = ICLSDevuelveDts.DevuelveValorParametros("SELECT idturno FROM grupos WHERE maquina = @p0", "S", Trim(txtCodigoM.Text))
 
             If CmaquinaT = "NULL" Or CmaquinaT = "" Then
                 Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Este Centro de Tabajo no tiene Ciclos de Producción asignados", CNT_TRES)
@@ -134,7 +134,7 @@ Public Class FrmRh01
             If BbanderaF3 = BANDERA_DOWN Then
                 If txtCodigoM.Text <> "" Then
                     Dim CmaquinaT As String = ""
-                    CmaquinaT = Trim(ClsFuncionesTK.ConsultaParametros("SELECT nombre FROM maquinas WHERE clave=@p0 AND estado=0", txtCodigoM.Text).AsEnumerable().Select(Function(f) f(0).ToString).FirstOrDefault())
+                    CmaquinaT = ICLSDevuelveDts.DevuelveValorParametros("SELECT nombre FROM maquinas WHERE clave=@p0 AND estado=0", "S", txtCodigoM.Text)
 
                     If CmaquinaT = "NULL" Or CmaquinaT = "" Then
                         Me.ICLSLlenaControl.Mensaje(Me.lblMensajes, Me.picMensajes, "Registro no encontrado", CNT_CINCO_Y_MEDIO)

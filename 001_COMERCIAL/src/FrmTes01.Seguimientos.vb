@@ -156,7 +156,6 @@ Partial Public Class FrmTes01
 
 
     Private Sub DgvPedidos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvPedidos.CellClick
-        Dim dt As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT clave FROM tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado WHERE ctipodoc=10 and Cfolio=@p0 and partida=" & Me.DgvPedidos.CurrentRow.Index + 1 & " and tipodoc='P'", Val(Me.TxtNoPedido.Text))
-        Me.LblEdo.Text = If(dt.Rows.Count > 0, Trim(dt.Rows(0)(0).ToString), "NULL")
+        Me.LblEdo.Text = IClsDevuelveDts.DevuelveValorParametros("SELECT clave FROM tblconceptostk as E INNER JOIN seguimiento as S ON E.Ident=S.Estado WHERE ctipodoc=10 and Cfolio=@p0 and partida=" & Me.DgvPedidos.CurrentRow.Index + 1 & " and tipodoc='P'", "S", Val(Me.TxtNoPedido.Text))
     End Sub
 End Class

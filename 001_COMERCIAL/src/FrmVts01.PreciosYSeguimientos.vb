@@ -30,7 +30,7 @@ Partial Public Class FrmVts01
 
                     If ClsFuncionesTK.ConsultaParametros("SELECT precio_m FROM lista WHERE cidclien01 =@p0 AND cidprodu01 =@p1 AND precio_m BETWEEN @p2 AND @p3", CDec(TxtCodigo.Text), idProducto, rng01, rng02).Rows.Count > 0 Then
 
-                        importe = CDbl(ClsFuncionesTK.ConsultaParametros("SELECT precio_m FROM lista WHERE cidclien01 =@p0 AND cidprodu01 =@p1", CDec(TxtCodigo.Text), idProducto).Rows(0)(0))
+                        importe = CDbl(IClsDevuelveDts.DevuelveValorParametros("SELECT precio_m FROM lista WHERE cidclien01 =@p0 AND cidprodu01 =@p1", "S", CDec(TxtCodigo.Text), idProducto))
 
                         If importe <> CDbl(DgvPedidos.Rows(r).Cells("Enviada").Value) Then
                             bnd = 5

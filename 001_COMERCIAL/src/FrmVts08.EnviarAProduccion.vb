@@ -140,11 +140,9 @@ Partial Public Class FrmVts08
                         End If
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Ciddocum01 FROM MGW10008 WHERE Cfolio=@p0 And cidconce01=2 and cseriedo01=@p1", Val(txtFolio.Text), Txtserie.Text)
-                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
+                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & IClsDevuelveDts.DevuelveValorParametros("SELECT Ciddocum01 FROM MGW10008 WHERE Cfolio=@p0 And cidconce01=2 and cseriedo01=@p1", "S", Val(txtFolio.Text), Txtserie.Text))
                         Else
-                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT CIDDOCUMENTO FROM admDocumentos WHERE Cfolio=@p0 And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO=@p1", Val(txtFolio.Text), Txtserie.Text)
-                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
+                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & IClsDevuelveDts.DevuelveValorParametros("SELECT CIDDOCUMENTO FROM admDocumentos WHERE Cfolio=@p0 And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO=@p1", "S", Val(txtFolio.Text), Txtserie.Text))
                         End If
 
                         MsgBox("El cliente ha excedido su límite de crédito", 64 + CInt(32 + 1), Nothing)
@@ -221,8 +219,7 @@ Partial Public Class FrmVts08
                         If MsgF2 <> "" Then
                             MsgBox(MsgF2, MsgBoxStyle.OkOnly, Nothing)
                         Else
-                            Dim dtEdo As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT estado FROM seguimiento where cfolio=@p0 and tipodoc='P'and serie=@p1", Val(txtFolio.Text), Txtserie.Text)
-                            If dtEdo.Rows.Count > 0 AndAlso Val(dtEdo.Rows(0)(0).ToString) = 1 Then
+                            If IClsDevuelveDts.DevuelveValorParametros("SELECT estado FROM seguimiento where cfolio=@p0 and tipodoc='P'and serie=@p1", "I", Val(txtFolio.Text), Txtserie.Text) = 1 Then
                                 If MsgBox("El pedido se encuentra en estado Suspendido, deseas enviar a Producir", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Nothing) = MsgBoxResult.Yes Then
                                     Dim datfechap As Date = dtpFechaPed.Value
                                     If OdbConnection.sTipoSistema = "AdminPAQ" Then
@@ -245,11 +242,9 @@ Partial Public Class FrmVts08
                         End If
 
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Ciddocum01 FROM MGW10008 WHERE Cfolio=@p0 And cidconce01=2 and cseriedo01=@p1", Val(txtFolio.Text), Txtserie.Text)
-                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
+                            IClsManttoTablas.operacion("UPDATE MGW10008 SET Cimporte01=0 WHERE Ciddocum01=" & IClsDevuelveDts.DevuelveValorParametros("SELECT Ciddocum01 FROM MGW10008 WHERE Cfolio=@p0 And cidconce01=2 and cseriedo01=@p1", "S", Val(txtFolio.Text), Txtserie.Text))
                         ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
-                            Dim dtDoc As DataTable = ClsFuncionesTK.ConsultaParametros("SELECT Ciddocumento FROM admDocumentos WHERE Cfolio=@p0 And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO=@p1", Val(txtFolio.Text), Txtserie.Text)
-                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & If(dtDoc.Rows.Count > 0, Trim(dtDoc.Rows(0)(0).ToString), "NULL"))
+                            IClsManttoTablas.operacion("UPDATE admDocumentos SET CIMPORTEEXTRA1=0 WHERE CIDDOCUMENTO=" & IClsDevuelveDts.DevuelveValorParametros("SELECT Ciddocumento FROM admDocumentos WHERE Cfolio=@p0 And CIDCONCEPTODOCUMENTO=2 and CSERIEDOCUMENTO=@p1", "S", Val(txtFolio.Text), Txtserie.Text))
                         End If
                     End If
 

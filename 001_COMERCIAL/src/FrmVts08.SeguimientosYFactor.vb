@@ -65,9 +65,9 @@ Partial Public Class FrmVts08
                 factor1 = 0
             Else
                 If sTipoSistema = "AdminPAQ" Then
-                    num = ClsFuncionesTK.ConsultaParametros("SELECT cimporte01 FROM MGW10005 WHERE Ccodigop01 = @p0", codigo).Rows(0)(0)
+                    num = IClsDevuelveDts.DevuelveValorParametros("SELECT cimporte01 FROM MGW10005 WHERE Ccodigop01 = @p0", "S", codigo)
                 Else
-                    num = ClsFuncionesTK.ConsultaParametros("SELECT CIMPORTEEXTRA1 FROM admProductos WHERE CCODIGOPRODUCTO = @p0", codigo).Rows(0)(0)
+                    num = IClsDevuelveDts.DevuelveValorParametros("SELECT CIMPORTEEXTRA1 FROM admProductos WHERE CCODIGOPRODUCTO = @p0", "S", codigo)
                 End If
                 If num > 0 Then
                     Dim aux As Double = FormatNumber(cantidad / num, 0)

@@ -22,7 +22,7 @@ Partial Public Class FrmAlm07
             Next
 
             dTotal = 0
-            If dSuma = CDbl(dgvTotales.Item("entradaTotMP", y).Value) Then
+            If dSuma <> CDbl(dgvTotales.Item("cantidadTotMP", y).Value) Then
                 Dim iFila As Integer = iObtenRen(dgvTotales.Item("codigoTotMp", y).Value)
                 If dSuma < CDbl(dgvTotales.Item("cantidadTotMP", y).Value) Then
                     dTotal = FormatNumber(CDbl(dgvTotales.Item("cantidadTotMP", y).Value) - dSuma, iDecimalesUnidades, True, TriState.UseDefault, TriState.UseDefault)

@@ -967,6 +967,46 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' FrmAlm07 Entradas por devolución: 10 de MP001 devueltos a tres órdenes que consumieron 10 cada una, a 2
+    ' decimales, quedan 3.33, 3.33 y 3.34; ajustar cuadra el redondeo contra lo devuelto (10) y no contra lo consumido (30).
+    <Fact>
+    Public Sub EntradaPorDevolucionCuadraElRedondeoConLoDevuelto()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (11425, 11426, 11427)")
+        Dim transaccion As Integer = CInt(Sql("SELECT COALESCE(MAX(iddocto), 0) FROM transacciodocto")(0)(0))
+        For Each orden In {11425, 11426, 11427}
+            For Each renglon In {New Object() {"0", "PT001", 1, 1, 0, orden}, New Object() {"PT001", "MP001", 2, 3, 10, orden}}
+                Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, serie, padre, codigo, idprodu01, seccion, unidad, cantidad, totalprod, cnombrep01, estado, ent_prod, salida_act, reservado, cancel_vir, bcierrecos, sufijo) " &
+                    "VALUES (@p5, '', 'OP', '', '1', @p0, @p1, @p2, @p3, '1', 10, 10, @p1, 0, 1, @p4, 0, 0, 0, 1)", renglon)
+            Next
+            Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', @p0, '', '01/12/2026', 'OP')", orden)
+        Next
+        OdbConnection.iDecimalesUnidades = 2
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+                EnLaOpcion(Of COMERCIAL.FrmAlm07)("M40010", avisos, Sub(frm)
+                    Llama(frm, "tsbBuscar_Click", frm, EventArgs.Empty)
+                    frm.rdbLibre.PerformClick()
+                    For Each orden In {"11425->OP", "11426->OP", "11427->OP"}
+                        frm.dgvFuente.CurrentCell = frm.dgvFuente.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = orden).Cells(0)
+                        Llama(frm, "btnAgregaUno_Click", frm, EventArgs.Empty)
+                    Next
+                    Llama(frm, "tsbAnalizar_Click", frm, EventArgs.Empty)
+                    Assert.True(frm.dgvMateriaPrima.RowCount = 1, String.Join(" | ", avisos))
+                    frm.dgvMateriaPrima.Rows(0).Cells("cantidadMP").Value = "10"
+                    Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                    Assert.Equal({3.33D, 3.33D, 3.34D}, frm.dgvDistribucion.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDec(r.Cells("cantidadProMP").Value)).OrderBy(Function(c) c).ToArray)
+                End Sub)
+            End Sub)
+            Assert.Empty(avisos)
+        Finally
+            OdbConnection.iDecimalesUnidades = 0
+            Sql("DELETE FROM transacciodocto WHERE iddocto > @p0", transaccion)
+            Sql("DELETE FROM planea_produccion WHERE orden IN (11425, 11426, 11427)")
+        End Try
+    End Sub
+
     ' Trabajo: FrmAmp06 Ejecutar. El rango de órdenes 9472 trae la orden como encabezado y su materia
     ' prima pendiente (cantidad - salida_act) con unidad, serie e ident de planea_produccion.
     <Fact>

@@ -84,7 +84,7 @@ Partial Public Class FrmAlm05
                                 saldo -= CDbl(registro(1))
                             End If
 
-                            iclsManttoTablas.operacion("UPDATE admMovimientos SET cimporteextra3=" & saldo & " WHERE cidproducto=" & producto & "AND cidmovimiento=(select cidmovim01 FROM planea_produccion WHERE ident=" & iposent & ")")
+                            iclsManttoTablas.operacion("UPDATE admMovimientos SET cimporteextra3=" & saldo & " WHERE cidproducto=" & producto & "AND cidmovtoowner=(select cidmovim01 FROM planea_produccion WHERE ident=" & iposent & ")")
 
                         End If
 

@@ -43,7 +43,7 @@ Partial Public Class FrmAmp01
             End If
 
             If sTipo = "General" Then
-                If dtLeePadre.Rows(i)("idtipocomponente").ToString.Trim = "4" = True Or dtLeePadre.Rows(i)("idtipocomponente").ToString.Trim = "2" = True Or dtLeePadre.Rows(i)("idtipocomponente").ToString.Trim = "1" = True Then
+                If dtLeePadre.Rows(i)("comp_mt").ToString.Trim = "4" = True Or dtLeePadre.Rows(i)("comp_mt").ToString.Trim = "2" = True Or dtLeePadre.Rows(i)("comp_mt").ToString.Trim = "1" = True Then
                     Dim nodosHijos As AdvancedDataGridView.TreeGridNodeCollection = nodoP.Nodes
                     ' Each child shows comp_mt, name, Cantidad, salida_act and saldo with
                     ' iDecimalesUnidades decimals. The last FormatNumber argument switches digit
@@ -73,12 +73,12 @@ Partial Public Class FrmAmp01
             ' Only "General" mode descends further, and only for component types 1, 2 and 4. Other
             ' rows stay leaves.
             If sTipo = "General" Then
-                If dtLeePadre.Rows(i)("idtipocomponente").ToString.Trim = "4" = True Or dtLeePadre.Rows(i)("idtipocomponente").ToString.Trim = "2" = True Or dtLeePadre.Rows(i)("idtipocomponente").ToString.Trim = "1" = True Then
+                If dtLeePadre.Rows(i)("comp_mt").ToString.Trim = "4" = True Or dtLeePadre.Rows(i)("comp_mt").ToString.Trim = "2" = True Or dtLeePadre.Rows(i)("comp_mt").ToString.Trim = "1" = True Then
                     ' codigoP is ByRef, so this assignment also changes the caller's variable
                     ' before recursing.
-                    codigoP = dtLeePadre.Rows(i)("idprodu01")
+                    codigoP = dtLeePadre.Rows(i)("codigo")
                     nodoHijos.Expand()
-                    recursiveHijo(codigoP, dtLeePadre.Rows(i)("padre").ToString.Trim, nodoHijos, sTipo, dtLeePadre.Rows(i)("grupo"))
+                    recursiveHijo(codigoP, dtLeePadre.Rows(i)("padre").ToString.Trim, nodoHijos, sTipo, dtLeePadre.Rows(i)("subgrupo"))
                 End If
             End If
 

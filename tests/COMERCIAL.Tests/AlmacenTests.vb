@@ -179,6 +179,41 @@ Public Class AlmacenTests
         End Using
         Assert.True(avisos.Count = 0 AndAlso grid.Rows.Count = 0, String.Join(" | ", avisos))
     End Sub
+    ' FrmAmp01 (sin diseño), Planeación (seguimiento general) de la orden 9730->OP: PT001 lleva el
+    ' subensamble MP001 (comp_mt 2, subgrupo 11), y este a MP002 (padre SE9730, grupo 11); el árbol
+    ' baja por el subensamble hasta MP002.
+    <Fact>
+    Public Sub SeguimientoGeneralBajaPorElSubensamble()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM planea_produccion WHERE orden = 9730")
+                        Sql("DELETE FROM estruc_producto WHERE codigo IN ('E9730', 'SE9730', 'E9731', 'MP9730')")
+                    End Sub
+        borra()
+        Try
+            Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, rh, comp_mt, cantidad) VALUES " &
+                "('0', 'E9730', 'PT001', 1, 0, 1, 1), ('E9730', 'SE9730', 'MP001', 2, 0, 2, 2), ('0', 'E9731', 'MP001', 2, 0, 1, 1), ('E9731', 'MP9730', 'MP002', 3, 0, 3, 1.5)")
+            Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, cantidad, totalprod, salida_act, ent_prod, grupo, subgrupo) VALUES " &
+                "(9730, '', 'OP', '', '0', 'E9730', 1, 4, 4, 0, 0, 0, 1), (9730, '', 'OP', '', 'E9730', 'SE9730', 2, 8, 8, 2.5, 0, 1, 11), " &
+                "(9730, '', 'OP', '', 'SE9730', 'MP9730', 3, 12, 12, 0, 0, 11, 0)")
+            Dim frm As COMERCIAL.FrmAmp01 = SinDiseno(Of COMERCIAL.FrmAmp01)()
+            Asigna(frm, "iclsDevuelveDts", New COMERCIAL.CLSdevuelveDts)
+            For Each nombre In {"TreeGridView1", "pnlSeguimiento", "CmbOrdPro"}
+                Dim p As PropertyInfo = GetType(COMERCIAL.FrmAmp01).GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+                p.SetValue(frm, Activator.CreateInstance(p.PropertyType))
+            Next
+            frm.TreeGridView1.AllowUserToAddRows = False
+            frm.TreeGridView1.Columns.Add(New AdvancedDataGridView.TreeGridColumn)
+            For c As Integer = 1 To 4
+                frm.TreeGridView1.Columns.Add("c" & c, "")
+            Next
+            frm.CmbOrdPro.Text = "9730->OP"
+            Llama(frm, "seguimiento", New Button With {.Text = ">>"}, "General")
+            Assert.Equal({"PRODUCTO TERMINADO UNO", "MATERIA PRIMA UNO", "MATERIA PRIMA DOS"}, frm.TreeGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(1).Value)).ToArray)
+        Finally
+            borra()
+        End Try
+    End Sub
 
     ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
     ' con folio vacío o con la letra de la empresa (E01-…, que Val leía como exponente): la orden elegida

@@ -190,7 +190,7 @@ Partial Public Class FrmAmp01
                     dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value = FormatNumber(0.0, iDecimalesUnidades)
 
                 Else
-                    dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value = FormatNumber(dgvCapaMulti.Item("cDisponibleM", dgvCapaMulti.CurrentRow.Index).Value, iDecimalesUnidades)
+                    dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value = FormatNumber(dgvCapaMulti.Item("cCantidadM", dgvCapaMulti.CurrentRow.Index).Value, iDecimalesUnidades)
                 End If
             Else
                 ' Outside returns, the entered quantity is kept and only reformatted to

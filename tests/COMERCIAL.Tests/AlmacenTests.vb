@@ -214,6 +214,22 @@ Public Class AlmacenTests
             borra()
         End Try
     End Sub
+    ' FrmAmp01 (sin diseño), capas múltiples de una entrada (devolución), en la rejilla que espera
+    ' dgvCapaMulti_CellEndEdit (cantidad en la columna 10, lo permitido en cDevueltoM): una cantidad
+    ' dentro de lo permitido (2 de 5) se queda como se escribió, no la disponible (8).
+    <Fact>
+    Public Sub DevolucionEnCapasMultiplesConservaLaCantidadEscrita()
+        Dim frm As COMERCIAL.FrmAmp01 = SinDiseno(Of COMERCIAL.FrmAmp01)()
+        Asigna(frm, "sMovimiento", "Entrada")
+        GetType(COMERCIAL.FrmAmp01).GetProperty("dgvCapaMulti", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, New DataGridView With {.AllowUserToAddRows = False})
+        For Each nombre In {"cSerieM", "cPedimentoM", "cFechaM", "cLoteM", "cFabricacionM", "cCaducidadM", "cDisponibleM", "cDevueltoM", "cIdCapaM", "cFolioM", "cCantidadM"}
+            frm.dgvCapaMulti.Columns.Add(nombre, "")
+        Next
+        frm.dgvCapaMulti.Rows.Add("", "", "", "L1", "", "", "8", "5", "1", "", "2")
+        frm.dgvCapaMulti.CurrentCell = frm.dgvCapaMulti.Item(10, 0)
+        Llama(frm, "dgvCapaMulti_CellEndEdit", frm.dgvCapaMulti, New DataGridViewCellEventArgs(10, 0))
+        Assert.Equal(2.0, CDbl(frm.dgvCapaMulti.Item("cCantidadM", 0).Value))
+    End Sub
 
     ' Trabajo: FrmAmp03 Sustitución de mezclas. La clave de la orden es orden + folio + "->" + tipodoc,
     ' con folio vacío o con la letra de la empresa (E01-…, que Val leía como exponente): la orden elegida

@@ -157,7 +157,7 @@ Partial Public Class FrmApt01
                                                           "m.CIDPRODU01 = " & sIdProd & " and " & _
                                                           "ns.CIDALMACEN = " & sIdAlma & " and " & _
                                                           "ns.CESTADO = 1" & _
-                                                          " order by m.CIDMOVIM01, ns.CIDSERIE asc", 0).Tables(2)
+                                                          " order by m.CIDMOVIM01, ns.CIDSERIE asc", 0).Tables(0)
             Else
                 sIdAlma = iclsDevuelveDts.DevuelveValor("distinct CIDALMACEN", "admAlmacenes", "where CCODIGOALMACEN='" + Replace(sAlmacen, "'", "''") + "'", "S").Trim()
                 dtSeriesDev = iclsDevuelveDts.DevuelveDTS("ns.CNUMEROSERIE as CNUMEROSERIE, ns.CIDSERIE as CIDSERIE, ns.CCOSTO as CCOSTO, d.CFOLIO as CFOLIO", _
@@ -170,7 +170,7 @@ Partial Public Class FrmApt01
                                                           "m.CIDPRODUCTO = " & sIdProd & " and " & _
                                                           "ns.CIDALMACEN = " & sIdAlma & " and " & _
                                                           "ns.CESTADO = 1" & _
-                                                          " order by m.CIDMOVIMIENTO, ns.CIDSERIE asc", 31).Tables(1)
+                                                          " order by m.CIDMOVIMIENTO, ns.CIDSERIE asc", 31).Tables(0)
             End If
         End If
         ' When the type is not SERIES or the movement is not Salida, the table stays empty, so the

@@ -1218,6 +1218,46 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' FrmApt01 (instancia sin diseño), Salida de un producto con series: las series de PT001 que la orden
+    ' 9487E01->OP entró al almacén 1 se listan para escoger.
+    <Fact>
+    Public Sub SalidaListaLasSeriesDeLaOrden()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM admMovimientosSerie WHERE CIDMOVIMIENTO=@p0", 9487)
+                        Sql("DELETE FROM admNumerosSerie WHERE CIDSERIE IN (9487, 9488)")
+                        Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO=@p0", 9487)
+                        Sql("DELETE FROM admDocumentos WHERE CIDDOCUMENTO=@p0", 9487)
+                    End Sub
+        borra()
+        Sql("INSERT INTO admDocumentos (CIDDOCUMENTO, CIDCONCEPTODOCUMENTO, CIDDOCUMENTODE, CFOLIO) VALUES (@p0, 1, 32, @p0)", 9487)
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDDOCUMENTODE, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CTEXTOEXTRA1) VALUES (@p0, @p0, 32, 1, 1, 2, '9487E01->OP')", 9487)
+        Sql("INSERT INTO admNumerosSerie (CIDSERIE, CIDPRODUCTO, CNUMEROSERIE, CIDALMACEN, CESTADO, CCOSTO) VALUES (9487, 1, 'SR-9487A', 1, 1, 10.5), (9488, 1, 'SR-9487B', 1, 1, 10.5)")
+        Sql("INSERT INTO admMovimientosSerie (CIDMOVIMIENTO, CIDSERIE) VALUES (9487, 9487), (9487, 9488)")
+        Dim movimiento As String = COMERCIAL.OdbConnection.tipoMovimiento
+        COMERCIAL.OdbConnection.tipoMovimiento = "Salida"
+        Try
+            Dim frm As COMERCIAL.FrmApt01 = SinDiseno(Of COMERCIAL.FrmApt01)()
+            Asigna(frm, "iclsDevuelveDts", New COMERCIAL.CLSdevuelveDts)
+            Asigna(frm, "sTipoCapa", "SERIES")
+            For Each nombre In {"CmbOrdPro", "dgvSeriesDev", "txtCantidadSerie"}
+                Dim p As PropertyInfo = GetType(COMERCIAL.FrmApt01).GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+                p.SetValue(frm, Activator.CreateInstance(p.PropertyType))
+            Next
+            frm.CmbOrdPro.Text = "9487E01->OP"
+            Dim grid As DataGridView = frm.dgvSeriesDev
+            grid.AllowUserToAddRows = False
+            For c As Integer = 0 To 5
+                grid.Columns.Add("c" & c, "")
+            Next
+            Llama(frm, "llenarSeries", "1", "1")
+            Assert.Equal({"SR-9487A", "SR-9487B"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
+        Finally
+            COMERCIAL.OdbConnection.tipoMovimiento = movimiento
+            borra()
+        End Try
+    End Sub
+
     ' FrmApt01 (no se arma en Mono: instancia sin diseño con sus controles), Devoluciones, Agregar: el
     ' renglón de PT001 de la orden 9486E01->OP lleva el id (9486) de su unidad, de nombre PZA 1/2'.
     <Fact>

@@ -82,13 +82,15 @@ Partial Public Class FrmApt01
             Else
                 If OdbConnection.sTipoSistema = "AdminPAQ" Then
                     cCadena = iclsLlenaControl.ElaboraFiltro(1, "Ccodigoc01", "'", "")
-                Else
+                ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                     cCadena = iclsLlenaControl.ElaboraFiltro(14, "CCODIGOCONCEPTO", "'", "")
+                Else
+                    cCadena = iclsLlenaControl.ElaboraFiltro(17, "ID", "'", "")
                 End If
                 If cCadena <> "0" Then
-                    If OdbConnection.sTipoSistema = "AdminPAQ" Then OdbConnection.GCondicion = "WHERE " & cCadena & " AND Ciddocum01 = 33 and CESTATUS=1 AND " Else OdbConnection.GCondicion = "WHERE " & cCadena & " AND CIDDOCUMENTODE = 33 and CESTATUS=1 AND "
+                    If OdbConnection.sTipoSistema = "AdminPAQ" Then OdbConnection.GCondicion = "WHERE " & cCadena & " AND Ciddocum01 = 33 and CESTATUS=1 AND " Else If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then OdbConnection.GCondicion = "WHERE " & cCadena & " AND CIDDOCUMENTODE = 33 and CESTATUS=1 AND " Else OdbConnection.GCondicion = "WHERE " & cCadena & " AND "
                 Else
-                    If OdbConnection.sTipoSistema = "AdminPAQ" Then OdbConnection.GCondicion = "WHERE Ciddocum01 = 0 and CESTATUS=1 AND " Else OdbConnection.GCondicion = "WHERE CIDDOCUMENTODE = 0 and CESTATUS=1 AND "
+                    If OdbConnection.sTipoSistema = "AdminPAQ" Then OdbConnection.GCondicion = "WHERE Ciddocum01 = 0 and CESTATUS=1 AND " Else If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then OdbConnection.GCondicion = "WHERE CIDDOCUMENTODE = 0 and CESTATUS=1 AND " Else OdbConnection.GCondicion = "WHERE ID = 17 AND "
                 End If
                 orden = "9"
                 orden2 = "10"

@@ -156,7 +156,7 @@ Partial Public Class FrmCmp01
                     Else
                         DgvCompras.Item("Cprecio", filaAct).Value = FormatNumber("0", decPrecio, TriState.True, TriState.True, TriState.True)
                     End If
-                    idProducto = CInt(Dts(0)(3).ToString.Trim)
+                    idProducto = CInt(Dts(0)(4).ToString.Trim)
                 Else
                     ' The rest of the row is left unchanged when the code is not found.
                     ICLSLlenaControl.Mensaje(LblInfo, picMensajes, "El código de producto no existe!!!", SIMSERR)

@@ -316,6 +316,7 @@ Public Class ComprasEmbarquesTests
                         escribe("Ccantidad", fila, p.Cantidad)
                         If p.Precio <> "" Then escribe("Cprecio", fila, p.Precio)
                     Next
+                    Assert.Equal(3, CInt(Campo(frm, "idProducto")))   ' el producto escogido es MP002 (id 3), no su precio de lista (5)
                     Assert.Equal("45.19", compras.Item("Cprecio", 1).Value)
                     compras.CurrentCell = compras.Item("Ccantidad", 0)   ' Tab desde el almacén de la primera partida
                     Llama(frm, "DgvCompras_KeyUp", compras, New KeyEventArgs(Keys.Tab))

@@ -57,7 +57,7 @@ Partial Public Class FrmEmb01
 
                 ElseIf DgvDetalle.Item(0, DgvDetalle.CurrentRow.Index).Value = "-" Then
 
-                    contraer(Trim(dgvDocumento.Item(1, dgvDocumento.CurrentRow.Index).Value), DgvDetalle.CurrentRow.Index, Trim(DgvDetalle.Item(0, DgvDetalle.CurrentRow.Index).Value))
+                    contraer(Trim(dgvDocumento.Item(0, dgvDocumento.CurrentRow.Index).Value), DgvDetalle.CurrentRow.Index, Trim(DgvDetalle.Item(7, DgvDetalle.CurrentRow.Index).Value))
 
                 Else
 

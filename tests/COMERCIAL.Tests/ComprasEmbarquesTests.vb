@@ -858,6 +858,39 @@ Public Class ComprasEmbarquesTests
         End Try
     End Sub
 
+    ' Hoja de embarque: la partida de PT001 del pedido 9821 tiene dos entregas parciales; abierta (marca "-"
+    ' con sus dos renglones parciales debajo), el clic en su marca la cierra: quita esos dos y deja "+".
+    <Fact>
+    Public Sub PartidaAbiertaSeCierraConSuMarca()
+        AbreEmpresaDemo()
+        Dim agregados As List(Of String) = SiembraPedidoAEmbarcar()
+        Sql("UPDATE admMovimientos SET CIMPORTEEXTRA2=1 WHERE CIDMOVIMIENTO=@p0", 9821)
+        Sql("DELETE FROM log_entregas_parciales WHERE fpedido=@p0", 9821)
+        Sql("INSERT INTO log_entregas_parciales (iddoc, idmov, fpedido, fechanue, cantidad, cantidadr) VALUES (9821, 9821, 9821, @p0, 4.5, 4.5), (9821, 9821, 9821, @p1, 5.5, 5.5)", New Date(2030, 3, 4), New Date(2030, 3, 11))
+        Dim avisos As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), hoja As New FrmEmb01
+                hoja.Show()
+                Espera(Function() CInt(Campo(hoja, "bandera")) = 1)
+                Dim pedidos As DataGridView = CType(Campo(hoja, "dgvDocumento"), DataGridView)
+                pedidos.CurrentCell = pedidos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "9821").Cells(0)
+                Llama(hoja, "dgvDocumento_Click", hoja, EventArgs.Empty)
+                Dim detalle As DataGridView = CType(Campo(hoja, "DgvDetalle"), DataGridView)
+                Assert.Equal("+", detalle.Rows(0).Cells(0).Value)
+                detalle.Rows(0).Cells(0).Value = "-"
+                detalle.Rows.Insert(1, 2)
+                detalle.CurrentCell = detalle.Rows(0).Cells(0)
+                Llama(hoja, "DgvDetalle_CellClick", hoja, New DataGridViewCellEventArgs(0, 0))
+                Assert.Empty(avisos)
+                Assert.Equal({"+", "MP002"}, {CStr(detalle.Rows(0).Cells(0).Value), CStr(detalle.Rows(1).Cells(2).Value)})
+                Assert.Equal(2, detalle.Rows.Count)
+            End Using
+        Finally
+            Sql("DELETE FROM log_entregas_parciales WHERE fpedido=@p0", 9821)
+            BorraPedidoAEmbarcar(agregados)
+        End Try
+    End Sub
+
     ' Hoja de Embarques desde el menú, con la hoja 9831 cargada: marcar Mover en sus dos partidas (el
     ' clic en la casilla) deja Mover unidad cambiar la unidad de la hoja; luego, con sólo la segunda
     ' marcada, Mover a un folio ya existente pasa esa partida (por su idemb) al folio abierto que se

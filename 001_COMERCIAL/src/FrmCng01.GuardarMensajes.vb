@@ -214,9 +214,7 @@ Partial Public Class FrmCng01
             For j As Integer = 1 To cadena.Length Step 1
                 val = 0
                 val = Asc(Mid(cadena, j, 1))
-                If val = 39 Then
-                    cadenamemo = cadenamemo & Mid(cadena, j, 2)
-                End If
+                cadenamemo = cadenamemo & Mid(cadena, j, 1)
 
             Next
         Else

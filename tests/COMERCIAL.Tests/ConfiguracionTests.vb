@@ -195,6 +195,7 @@ Public Class ConfiguracionTests
                     fila("asunto") = "Pedido de O'Brien"
                     fila("cuerpo") = "Su tubo de 1/2' salió"
                     fila("firma") = "Atte. D'Angelo"
+                    Assert.Equal("Atte. D'Angelo", Llama(frm, "PreparaCadenaMemo", "Atte. D'Angelo", CByte(2)))   ' la firma como la muestra un subestado escogido
                     Llama(frm, "tstGuardar_Click", frm, EventArgs.Empty)
                     Espera(Function() CByte(Campo(frm, "datCargados")) = 1)
                 End Sub)

@@ -43,7 +43,7 @@ Partial Public Class FrmPln06
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
                             valor = iClsDevuelveDts.DevuelveValor("ccodigop01", "mgw10005", "WHERE mgw10005.ccodigop01 = '" & CStr(DgvPedidos.Item(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value & "").Replace("'", "''") & "' AND Ctipopro01=1", "S")
                         Else
-                            If OdbConnection.sTipoSistema = "LORLEREL I PRODUCCION" Then
+                            If OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                                 valor = iClsDevuelveDts.DevuelveValor("CCODIGOPRODUCTO", "admProductos", "WHERE admProductos.CCODIGOPRODUCTO = '" & CStr(DgvPedidos.Item(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value & "").Replace("'", "''") & "' AND CTIPOPRODUCTO=1", "S")
                             Else
                                 valor = iClsDevuelveDts.DevuelveValor("ProductKey", "orgProduct", "WHERE ProductKey = '" & CStr(DgvPedidos.Item(Ccodigo.Index, DgvPedidos.CurrentRow.Index).Value & "").Replace("'", "''") & "' AND ProductTypeID<>4", "S")

@@ -422,6 +422,39 @@ Public Class PlaneacionTests
         End Try
     End Sub
 
+    ' Orden de producción (FrmPln06), Nuevo: el servicio SV9710 (tipo 3, con estructura) elegido con F3 en el
+    ' código de la partida se revisa en admProductos (la revisión de estructura del tipo de sistema), sin avisos.
+    <Fact>
+    Public Sub OrdenDeProduccionAceptaUnServicioConEstructura()
+        AbreEmpresaDemo()
+        Dim borra = Sub()
+                        Sql("DELETE FROM estruc_producto WHERE idprodu01=9710")
+                        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=9710")
+                    End Sub
+        borra()
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CTIPOPRODUCTO, CSTATUSPRODUCTO, CIDUNIDADBASE) VALUES (9710, 'SV9710', 'SERVICIO 9710', 3, 1, 1)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, comp_mt) VALUES ('0', 'E-SV9710', 'SV9710', 9710, 1)")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmPln06
+                frm.Show()
+                Llama(frm, "TsbNuevo_Click", frm, EventArgs.Empty)
+                Dim grid As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+                grid.CurrentCell = grid(0, 0)
+                Llama(frm, "DgvPedidos_CellClick", grid, New DataGridViewCellEventArgs(0, 0))
+                Using b As Timer = EligeEnBusqueda("SV9710", avisos)
+                    Llama(frm, "desplegarVentana", "")
+                End Using
+                Assert.Equal("SV9710", CStr(grid(0, 0).Value))
+            End Using
+                        End Sub)
+            Assert.Empty(avisos)
+        Finally
+            borra()
+        End Try
+    End Sub
+
 
     ' Eliminar la orden de producción 9560 de la serie B borra las características de sus renglones y
     ' deja las de la orden del mismo folio sin serie.

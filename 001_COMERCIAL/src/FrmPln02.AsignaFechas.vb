@@ -111,9 +111,9 @@ Partial Public Class FrmPln02
                                 iRow = grdPartidas.CurrentRow.Index
                                 'reprograma los componentes inferior inmediato.
                                 If dtDatos.Rows.Count > 0 Then
-                                    ' Yes finishes here, after only the selected component has
-                                    ' been moved. No falls through to the loop's later passes.
-                                    If MsgBox("Deseas reprogramar los componentes superiores al componente seleccionado", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                                    ' No finishes here, after only the selected component has
+                                    ' been moved. Yes falls through to the loop's later passes.
+                                    If MsgBox("Deseas reprogramar los componentes superiores al componente seleccionado", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                                         MsgBox("El proceso terminó de forma satisfactoria!!!")
                                         pnlAsigFech.Visible = False
                                         tabprincipal.Enabled = True

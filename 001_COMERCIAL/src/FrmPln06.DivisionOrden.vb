@@ -13,15 +13,15 @@ Partial Public Class FrmPln06
     Private Sub despliegaOrden(ByRef folio As Integer)
         Try
             Dim dtsCte As DataTable
-            ' The system type selects the table and column names. The first eleven columns keep
-            ' the same order in all three queries, so the index reads below line up. The last
-            ' query does not filter by series and excludes product type 4.
+            ' The system type selects the table and column names. The fourteen columns keep the
+            ' same order in all three queries, so the index reads below line up. The last query
+            ' does not filter by series and excludes product type 4.
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
                 dtsCte = iClsDevuelveDts.DevuelveDTS("fecha,codcteprov,Crazonso01,crfc,ccodigop01,cnombrep01,ccodigoa01,unidades,cnombreu01,idmovi,serie,observdoc,observmov,muestra", "transacciodocto INNER JOIN mgw10002 ON transacciodocto.codcteprov = mgw10002.ccodigoc01 INNER JOIN transacciomovi ON transacciodocto.iddocto=transacciomovi.iddocto INNER JOIN mgw10005 ON transacciomovi.idprod=mgw10005.cidprodu01 INNER JOIN mgw10003 ON transacciomovi.idalm=mgw10003.cidalmacen INNER JOIN mgw10026 ON transacciomovi.idunidad=mgw10026.cidunidad", "WHERE concep='OP' AND folio=" & folio & " and serie='" & Txtserie.Text.Replace("'", "''") & "' order by consec", 0).Tables(0)
             ElseIf OdbConnection.sTipoSistema = "LORLEREL I COMERCIAL" Then
                 dtsCte = iClsDevuelveDts.DevuelveDTS("fecha,codcteprov,CRAZONSOCIAL,crfc,ccodigoproducto,CNOMBREPRODUCTO,CCODIGOALMACEN,unidades,CNOMBREUNIDAD,idmovi,serie,observdoc,observmov,muestra", "transacciodocto INNER JOIN admClientes ON transacciodocto.codcteprov = admClientes.CCODIGOCLIENTE INNER JOIN transacciomovi ON transacciodocto.iddocto=transacciomovi.iddocto INNER JOIN admProductos ON transacciomovi.idprod=admProductos.cidproducto INNER JOIN admAlmacenes ON transacciomovi.idalm=admAlmacenes.cidalmacen INNER JOIN admUnidadesMedidaPeso ON transacciomovi.idunidad=admUnidadesMedidaPeso.cidunidad", "WHERE concep='OP' AND folio=" & folio & " and serie='" & Txtserie.Text.Replace("'", "''") & "' order by consec", 0).Tables(0)
             Else
-                dtsCte = iClsDevuelveDts.DevuelveDTS("fecha,codcteprov,OfficialName,IdentificationValue,codprod,ProductName,DepotID,unidades,Unit,idmovi,serie", "transacciodocto INNER JOIN orgBusinessEntity ON transacciodocto.codcteprov = orgBusinessEntity.BusinessEntityKey INNER JOIN transacciomovi ON transacciodocto.iddocto=transacciomovi.iddocto INNER JOIN orgProduct ON transacciomovi.codprod=orgProduct.ProductKey INNER JOIN orgDepot ON transacciomovi.idalm=orgDepot.DepotID inner join orgIdentificationKey on orgBusinessEntity.BusinessEntityID=orgIdentificationKey.BusinessEntityID", "WHERE concep='OP' AND folio=" & folio & " and ProductTypeID<>4" & "", 0).Tables(0)
+                dtsCte = iClsDevuelveDts.DevuelveDTS("fecha,codcteprov,OfficialName,IdentificationValue,codprod,ProductName,DepotID,unidades,Unit,idmovi,serie,observdoc,observmov,muestra", "transacciodocto INNER JOIN orgBusinessEntity ON transacciodocto.codcteprov = orgBusinessEntity.BusinessEntityKey INNER JOIN transacciomovi ON transacciodocto.iddocto=transacciomovi.iddocto INNER JOIN orgProduct ON transacciomovi.codprod=orgProduct.ProductKey INNER JOIN orgDepot ON transacciomovi.idalm=orgDepot.DepotID inner join orgIdentificationKey on orgBusinessEntity.BusinessEntityID=orgIdentificationKey.BusinessEntityID", "WHERE concep='OP' AND folio=" & folio & " and ProductTypeID<>4" & "", 0).Tables(0)
             End If
 
             ' The header fields repeat on every line, so they are read from the first row only.

@@ -32,7 +32,8 @@ Partial Public Class FrmPln06
                 Dim cad As String = dtEstructura(index).Item(0).ToString.Trim & "!" & dtEstructura(index).Item(1).ToString.Trim & "!" & dtEstructura(index).Item(2).ToString.Trim & "!" & dtEstructura(index).Item(3).ToString.Trim & "!" & dtEstructura(index).Item(4).ToString.Trim
                 lstFormulas.Add(cad)
             End If
-            If dtEstructura(index).Item(5) < 50 Then
+            ' Components below level 3 (comp_mt) have a structure of their own, read from its root (padre='0').
+            If dtEstructura(index).Item(2) < 3 Then
                 formulas(iClsDevuelveDts.DevuelveValor("codigo", "estruc_producto EP inner join " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "mgw10005", "admProductos") & " M05 on EP.idprodu01=M05." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "cidprodu01", "CIDPRODUCTO"), "where " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CCODIGOP01='", "CCODIGOPRODUCTO='") & Replace(Convert.ToString(dtEstructura(index).Item(0)), "'", "''") & "' and padre='0'", "S"))
             End If
         Next

@@ -56,10 +56,13 @@ Partial Public Class FrmGen29
             ' Both result sets share the codigo, descripcion and identificador columns, so Merge
             ' appends document rows and OP transaction rows into one list. Sorting the DefaultView
             ' alone leaves the rows in place, so ToTable copies them out in codigo order before
-            ' the lookup sees them.
-            DTOrdenc.Merge(DTOrdenc1)
-            DTOrdenc.DefaultView.Sort = "codigo asc"
-            DTOrdenc = DTOrdenc.DefaultView.ToTable
+            ' the lookup sees them. The third system type builds no table: its lookup reads the
+            ' G* fields set above.
+            If DTOrdenc IsNot Nothing Then
+                DTOrdenc.Merge(DTOrdenc1)
+                DTOrdenc.DefaultView.Sort = "codigo asc"
+                DTOrdenc = DTOrdenc.DefaultView.ToTable
+            End If
             If tipo = "inicio" Then
                 ' sTextoF3 is shared state that pre-fills the lookup's search text. It is cleared
                 ' right after each lookup so it does not carry into the next one.

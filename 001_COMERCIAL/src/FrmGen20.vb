@@ -365,7 +365,7 @@ Public Class FrmGen20
                                 columna = columna + 1
                             End While
                             idProce = iCLSdevuelveDts.DevuelveValor("id_pross", "procesos", "where nombre = '" & SqlTexto(Cabadena(5)) & "'", "S")
-                            If idProce <> "NULL" Then
+                            If idProce <> "NULL" Or UCase(Cabadena(4)) = "I" Or UCase(Cabadena(4)) = "E" Then
                                 Dim tipoA As Integer
 
                                 If Cabadena(4) = "P" Or Cabadena(4) = "p" Then
@@ -417,16 +417,20 @@ Public Class FrmGen20
         Dim i As Integer = vbFalse
         Dim total As Integer = DgvActividades.Rows.Count() - 1
         i = vbFalse
+        ' True (not in the grid): the caller inserts it, or updates it when validaExistencia finds
+        ' it in tblActividades; False (in the grid): the caller only updates it.
+        validaExistenciaExcel = vbTrue
+        validaExistencia = vbFalse
         While i <= total
 
             If actividad = DgvActividades(0, i).Value.ToString.Trim Then
-                validaExistenciaExcel = vbTrue
+                validaExistenciaExcel = vbFalse
                 Exit Function
             End If
             i = i + 1
             validaExistenciaExcel = vbTrue
             Dim busqueda = iCLSdevuelveDts.DevuelveValor("*", "tblActividades", "where codactiv='" & SqlTexto(actividad) & "'", "S")
-            If busqueda <> "" Then
+            If busqueda <> "" And busqueda <> "NULL" Then
                 validaExistencia = vbTrue
             End If
         End While

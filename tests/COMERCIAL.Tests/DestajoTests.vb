@@ -59,6 +59,48 @@ Public Class DestajoTests
         End Try
     End Sub
 
+    ' Importar un libro (renglones 27 y 29 del formato): ACT922, guardada y no en el primer renglón de
+    ' la rejilla, se actualiza; ACT923, nueva, se agrega (antes se "actualizaba" sin existir y no quedaba).
+    <Fact>
+    Public Sub ImportarActividadesActualizaLaGuardadaYAgregaLaNueva()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblactividades WHERE codactiv IN ('ACT921', 'ACT922', 'ACT923')")
+        Sql("INSERT INTO tblactividades (codactiv, nomactiv, costactiv, minactiv, tipo_act, idproce) VALUES ('ACT921', 'BARRIDO', 1, 0, 4, 0), ('ACT922', 'LAVADO', 2, 0, 4, 0)")
+        Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "actividades922.xlsx")
+        Using libro As New ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.AddWorksheet("Hoja1")
+            hoja.Cell(27, 1).Value = "ACT922" : hoja.Cell(27, 2).Value = "LAVADO DE MOLDE" : hoja.Cell(27, 3).Value = 3.5 : hoja.Cell(27, 4).Value = 0 : hoja.Cell(27, 5).Value = "I"
+            hoja.Cell(29, 1).Value = "ACT923" : hoja.Cell(29, 2).Value = "SECADO" : hoja.Cell(29, 3).Value = 4.25 : hoja.Cell(29, 4).Value = 0 : hoja.Cell(29, 5).Value = "E"
+            libro.SaveAs(archivo)
+        End Using
+        Dim frm As New FrmGen20
+        Dim avisos As New List(Of String)
+        Try
+            frm.Show()
+            ' El diálogo Abrir de Mono (CommonDialog+DialogForm): el nombre del libro y Abrir.
+            Using abre As New Timer With {.Interval = 200}, c As Timer = CierraAvisos(avisos)
+                AddHandler abre.Tick, Sub()
+                                          Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "DialogForm")
+                                          If f Is Nothing Then Exit Sub
+                                          abre.Stop()
+                                          Dim dialogo As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                                          Dim campoDe = Function(nombre As String) GetType(FileDialog).GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
+                                          CType(campoDe("fileNameComboBox"), ComboBox).Text = archivo
+                                          CType(campoDe("openSaveButton"), Button).PerformClick()
+                                      End Sub
+                abre.Start()
+                Llama(frm, "tsbImport_Click", frm, EventArgs.Empty)
+            End Using
+            Dim dt As DataTable = Sql("SELECT codactiv, nomactiv, costactiv, tipo_act FROM tblactividades WHERE codactiv IN ('ACT922', 'ACT923') ORDER BY codactiv")
+            Assert.True(avisos.Count = 0, String.Join(" | ", avisos))
+            Assert.Equal({"ACT922 LAVADO DE MOLDE 3.5 4", "ACT923 SECADO 4.25 5"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim & " " & r(1).ToString.Trim & " " & CDec(r(2)).ToString("0.##", Globalization.CultureInfo.InvariantCulture) & " " & CInt(r(3))).ToArray())
+        Finally
+            frm.Hide()
+            Sql("DELETE FROM tblactividades WHERE codactiv IN ('ACT921', 'ACT922', 'ACT923')")
+            IO.File.Delete(archivo)
+        End Try
+    End Sub
+
     ' Minutos de comida (661) y de jornada (663) del día, de la configuración de destajos, donde faltan;
     ' devuelve los tipos agregados (con el ident dado) para BorraMinutosDelDia.
     Private Shared Function SiembraMinutosDelDia(ident As Integer) As List(Of Integer)

@@ -30,16 +30,18 @@ Partial Public Class FrmGen22
         ' Invariant culture writes the decimal as a dot for the SQL text, so 480,5 typed under a
         ' comma culture is sent as 480.5. A failed parse sends 0.
         Dim sMinJornadas As String = dMinJornadas.ToString(CultureInfo.InvariantCulture)
-        sValor = iCLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=663", "S").Trim
-        ' The text NULL from the lookup means no 663 row exists yet, so one is inserted.
+        ' The minutes are those of the working date's weekday, as dtpFechaLab_ValueChanged reads them.
+        Dim sDiaLab As String = sDia(CInt(dtpFechaLab.Value.DayOfWeek))
+        sValor = iCLSdevuelveDts.DevuelveValorParametros("select valor from tblconfiguraciontk where ctipodoc=663 and descrip=@p0", "S", sDiaLab).Trim
+        ' The text NULL from the lookup means that day has no 663 row yet, so one is inserted.
         If sValor = "NULL" Then
             Dim sConsecutivo As String
             ' The new ident is one above the current highest.
             sConsecutivo = iCLSdevuelveDts.DevuelveValor("max (ident)+1", "tblconfiguraciontk", "", "S").Trim
-            iClsManttoTablas.operacion("insert into tblconfiguraciontk(ident,valor,descrip,validar,ctipodoc) values(" & sConsecutivo & "," & sMinJornadas & ",'Total de minutos por Jornadas',0,663)")
+            ClsFuncionesTK.ConsultaParametros("insert into tblconfiguraciontk(ident,valor,descrip,validar,ctipodoc) values(" & sConsecutivo & "," & sMinJornadas & ",@p0,0,663)", sDiaLab)
             MsgBox("El registro se guardo de forma correcta")
         Else
-            iClsManttoTablas.operacion("UPDATE tblconfiguraciontk SET valor=" & sMinJornadas & " WHERE ctipodoc=663")
+            ClsFuncionesTK.ConsultaParametros("UPDATE tblconfiguraciontk SET valor=" & sMinJornadas & " WHERE ctipodoc=663 and descrip=@p0", sDiaLab)
             MsgBox("El registro se actualizo de la forma correcta")
         End If
     End Sub
@@ -63,14 +65,14 @@ Partial Public Class FrmGen22
 
         txtMinComida.Text = iCLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=661 and descrip='" & sDia(iDia) & "'", "S").Trim
         If txtMinComida.Text = "NULL" Then
-            txtMinComida.Text = FormatNumber(0.00, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
+            txtMinComida.Text = FormatNumber(0.00, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
         Else
             txtMinComida.Text = FormatNumber(txtMinComida.Text, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True)
         End If
 
         txtMinJornadas.Text = iCLSdevuelveDts.DevuelveValor("valor", "tblconfiguraciontk", "where ctipodoc=663 and descrip='" & sDia(iDia) & "'", "S").Trim
         If txtMinJornadas.Text = "NULL" Then
-            txtMinJornadas.Text = FormatNumber(0.00, OdbConnection.iDecimalesUnidades, TriState.False, TriState.False, TriState.False)
+            txtMinJornadas.Text = FormatNumber(0.00, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.False)
         Else
             txtMinJornadas.Text = FormatNumber(txtMinJornadas.Text, OdbConnection.iDecimalesUnidades, TriState.True, TriState.False, TriState.True)
         End If

@@ -152,6 +152,46 @@ Public Class DestajoTests
         End Using
     End Sub
 
+    ' Los minutos de jornada guardados con el botón (Button3) son los del día de la fecha laboral: al
+    ' volver a ese día se leen, y los de los otros días quedan (antes iban con otra descripción, o a todos los días).
+    <Fact>
+    Public Sub MinutosDeJornadaGuardadosSonLosDelDiaDeLaFecha()
+        AbreEmpresaDemo()
+        Dim guardados As DataTable = Sql("SELECT ident, valor, descrip, validar FROM tblconfiguraciontk WHERE ctipodoc = 663")
+        Dim manana As Date = Today.AddDays(1)
+        Dim dia As String = {"DOMINGO", "LUNES", "MARTES", "MIERCOLES", "JUEVES", "VIERNES", "SABADO"}(CInt(manana.DayOfWeek))
+        Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 663 AND descrip = @p0", dia)
+        Dim avisos As New List(Of String), agregados As List(Of Integer) = SiembraMinutosDelDia(9132)
+        Dim decimales As Integer = OdbConnection.iDecimalesUnidades
+        OdbConnection.iDecimalesUnidades = 1   ' el de la empresa demo, como al abrirla
+        Try
+            Using c As Timer = CierraAvisos(avisos), frm As FrmGen22 = AbreAsignacion()
+                Dim hoy As String = CType(Campo(frm, "txtMinJornadas"), TextBox).Text
+                Dim fecha As DateTimePicker = CType(Campo(frm, "dtpFechaLab"), DateTimePicker)
+                fecha.Value = manana
+                CType(Campo(frm, "txtMinJornadas"), TextBox).Text = "450"
+                Llama(frm, "Button3_Click", frm, EventArgs.Empty)
+                fecha.Value = Today
+                Assert.Equal(hoy, CType(Campo(frm, "txtMinJornadas"), TextBox).Text)
+                fecha.Value = manana
+                Assert.Equal(450.0, CDbl(CType(Campo(frm, "txtMinJornadas"), TextBox).Text))
+                ' Un día sin minutos, con 0 decimales: 0 (antes "" y "Conversion from string """).
+                Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 663 AND descrip = @p0", dia)
+                OdbConnection.iDecimalesUnidades = 0
+                fecha.Value = Today
+                fecha.Value = manana
+                Assert.Equal("0", CType(Campo(frm, "txtMinJornadas"), TextBox).Text)
+            End Using
+        Finally
+            OdbConnection.iDecimalesUnidades = decimales
+            BorraMinutosDelDia(9132, agregados)
+            Sql("DELETE FROM tblconfiguraciontk WHERE ctipodoc = 663")
+            For Each r As DataRow In guardados.Rows
+                Sql("INSERT INTO tblconfiguraciontk (ident, valor, descrip, validar, ctipodoc) VALUES (@p0, @p1, @p2, @p3, 663)", r("ident"), r("valor"), r("descrip"), r("validar"))
+            Next
+        End Try
+    End Sub
+
     ' El F3 del operario (btnProducto) llena el operario, no el capturista.
     <Fact>
     Public Sub AsignacionDeCuponesEligeAlOperario()

@@ -377,19 +377,19 @@ Public Class FrmIng03
                     continua = False
                     Exit For
                 End If
-                If Me.CmbEstado.Text.Trim <> Me.DgvMoldes(4, i).Value Then
+                If Me.CmbEstado.Text.Trim <> Me.DgvMoldes(5, i).Value Then
                     continua = False
                     Exit For
                 End If
-                If Me.CmbProceso.Text.Trim <> Me.DgvMoldes(5, i).Value Then
+                If Me.CmbProceso.Text.Trim <> Me.DgvMoldes(6, i).Value Then
                     continua = False
                     Exit For
                 End If
-                If Me.CmbPropiedad.Text.Trim <> Me.DgvMoldes(7, i).Value Then
+                If Me.CmbPropiedad.Text.Trim <> Me.DgvMoldes(8, i).Value Then
                     continua = False
                     Exit For
                 End If
-                If Me.chkIntegra.Checked <> Me.DgvMoldes(8, i).Value Then
+                If Me.chkIntegra.Checked <> (Me.DgvMoldes(9, i).Value = 1) Then
                     continua = False
                     Exit For
 

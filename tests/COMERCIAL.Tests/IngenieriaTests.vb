@@ -1023,6 +1023,34 @@ Public Class IngenieriaTests
         Assert.Contains("P9611", claves)
     End Sub
 
+    ' Cerrar con una operación elegida (integradora) y sin cambios no pregunta si sale sin guardar (antes
+    ' comparaba Estado, Proceso, Propiedad e Integrador con otras columnas y preguntaba siempre).
+    <Fact>
+    Public Sub OperacionElegidaSinCambiosCierraSinPreguntar()
+        AbreEmpresaDemo()
+        If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 30").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, '1', 'ACTIVO', 30)")
+        If Sql("SELECT ident FROM tblconceptostk WHERE ctipodoc = 91").Rows.Count = 0 Then Sql("INSERT INTO tblconceptostk (ident, clave, descrip, ctipodoc) VALUES (1, 'PROPIO', 'PROPIO', 91)")
+        Sql("DELETE FROM procesos WHERE clave = @p0", "P96")
+        Sql("INSERT INTO procesos (clave, nombre, v_inef, merma, cost_mo, cost_gi, ccosto, tipo_proc, gop, secuencia) VALUES ('P96', 'PROCESO 96', 3600, 0, 0, 0, 0, 0, 0, 1)")
+        Sql("DELETE FROM moldes WHERE cve_molde = @p0", "OP9616")
+        Sql("INSERT INTO moldes (cve_molde, nombre, n_cav, tcambiom, codigo_m, estado, proceso, observacio, propiedad, integrador) VALUES ('OP9616', 'OPERACION 9616', 2, 1.5, 'OPE-OPE-961-60', @p0, 'P96', 'SIN CAMBIOS', @p1, 1)",
+            CDec(Sql("SELECT MAX(ident) FROM tblconceptostk WHERE ctipodoc = 30").Rows(0)(0)), CDec(Sql("SELECT MAX(ident) FROM tblconceptostk WHERE ctipodoc = 91").Rows(0)(0)))
+        Dim frm As New FrmIng03
+        Dim avisos As New List(Of String)
+        Try
+            Using ContestaSi(avisos)
+                frm.Show()
+                Dim rejilla As DataGridView = CType(Campo(frm, "DgvMoldes"), DataGridView)
+                rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = "OP9616").Cells(0)
+                frm.Close()
+            End Using
+            Assert.Empty(avisos)
+        Finally
+            Sql("DELETE FROM moldes WHERE cve_molde = @p0", "OP9616")
+            BorraSiembra()
+        End Try
+    End Sub
+
     ' Operación OP9615 con el estado y la propiedad que haya (o los que siembra la prueba de alta); su
     ' producto 9615 tiene un ciclo en segundos y uno batch de OP9615 y uno de otra operación.
     <Fact>

@@ -73,7 +73,7 @@ Partial Public Class FrmCos06
         expanderGroup = TryCast(expanderPanel.Parent, GroupBox)
         If expanderGroup Is Nothing Then Exit Sub
 
-        Dim index As Integer = CInt(Microsoft.VisualBasic.Right(pic.Name, 1)) - 1
+        Dim index As Integer = CInt(Mid(pic.Name, 4)) - 1
         Dim exp As Boolean = expanded(index)
         Dim gsize As Size = grSize(index)
         exp = (exp = False)

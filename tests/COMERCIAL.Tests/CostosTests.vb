@@ -641,6 +641,13 @@ Public Class CostosTests
                 Dim grid As DataGridView = grupo.Parent.Parent.Controls.OfType(Of DataGridView).Single()
                 Dim luz As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "LZ9744")
                 Assert.Equal({1.0, 45.0}, {CDbl(luz.Cells(4).Value), CDbl(luz.Cells(5).Value)})
+                ' La flecha de cada grupo pliega el suyo: la del grupo 10, la del primero de
+                ' administración (11) y luego la del primero de indirectos (1).
+                For Each nombre As String In {"Pic10", "Pic11", "pic1"}
+                    Dim flecha As PictureBox = CType(Campo(frm, nombre), PictureBox)
+                    Llama(frm, "pic1_Click", flecha, EventArgs.Empty)
+                    Assert.Equal(flecha.Parent.Height, flecha.Parent.Parent.Height)
+                Next
             End Using
             sim.Close()
         End Using

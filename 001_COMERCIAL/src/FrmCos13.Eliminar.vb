@@ -42,13 +42,13 @@ Partial Public Class FrmCos13
 
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
-        ' The chosen month and year are copied to their text boxes before the editing area is
-        ' enabled.
+        ' The chosen month and year are copied to their text boxes before the import panel is
+        ' shown and the editing area and toolbar are locked.
         txtMes.Text = cmbMes.Text
         txtAnio.Text = nudAnio.Value
-        grbMovimientos.Enabled = True
-        tstMenu.Enabled = True
-        pnlExporta.Visible = False
+        grbMovimientos.Enabled = False
+        tstMenu.Enabled = False
+        pnlExporta.Visible = True
     End Sub
 
     Private Sub dgvMontos_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMontos.CellContentClick

@@ -25,8 +25,8 @@ Partial Public Class FrmCos13
 
                 worksheet = workbook.Worksheets.Item(sNomHoja)
 
-                If validar(worksheet) Then
-                    Dim xln As Integer = 13
+                If Not validar(worksheet) Then
+                    Dim xln As Integer = 10
                     Dim sCodGasto As String = Trim(worksheet.Range("A" & xln).Value)
 
                     dFecha = CDate("01/" & IIf(cmbMes.SelectedIndex + 1 < 10, "0" & CStr(cmbMes.SelectedIndex + 1), cmbMes.SelectedIndex + 1) & "/" & nudAnio.Value)

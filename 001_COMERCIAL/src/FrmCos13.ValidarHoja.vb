@@ -120,14 +120,14 @@ Partial Public Class FrmCos13
     End Function
 
     ''' <summary>
-    ''' Cancel clears the form, locks the movements group and the toolbar, and shows the export
-    ''' panel again.
+    ''' Cancel clears the form, unlocks the movements group and the toolbar, and hides the import
+    ''' panel.
     ''' </summary>
     Private Sub btnCancelDup_Click(sender As Object, e As EventArgs) Handles btnCancelDup.Click
         ActionCancel(False)
-        grbMovimientos.Enabled = False
-        tstMenu.Enabled = False
-        pnlExporta.Visible = True
+        grbMovimientos.Enabled = True
+        tstMenu.Enabled = True
+        pnlExporta.Visible = False
     End Sub
 
     Private Sub txtMes_TextChanged(sender As Object, e As EventArgs) Handles txtMes.TextChanged

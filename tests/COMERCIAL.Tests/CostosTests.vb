@@ -304,6 +304,68 @@ Public Class CostosTests
         Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9704'")
     End Sub
 
+    ' Como el usuario en el diálogo de abrir de Mono: teclea la ruta del archivo y pulsa Abrir.
+    Private Shared Function EligeArchivo(dialogo As FileDialog, archivo As String) As Timer
+        Dim campo = Function(nombre As String) GetType(FileDialog).GetField(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialogo)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim forma As Form = CType(campo("form"), Form)
+                               If forma Is Nothing OrElse Not forma.Visible Then Exit Sub
+                               t.Stop()
+                               CType(campo("fileNameComboBox"), ComboBox).Text = archivo
+                               CType(campo("openSaveButton"), Button).PerformClick()
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ' Trabajo (FrmCos13): Importar muestra su panel con el mes y el año elegidos; Aceptar con una hoja
+    ' válida (encabezados en el renglón 8, gastos G9711 y G9712 desde el 10), Ambos, da de alta los dos
+    ' gastos con sus montos del mes. Cancelar cierra el panel y devuelve la barra.
+    <Fact>
+    Public Sub ImportarHojaValidaDaDeAltaLosGastos()
+        AbreEmpresaDemo()
+        Dim borra As Action = Sub()
+                                  Sql("DELETE FROM tblmonext WHERE idgtoext IN (SELECT idgtoext FROM tblgextras WHERE codgtoext IN ('G9711', 'G9712'))")
+                                  Sql("DELETE FROM tblgextras WHERE codgtoext IN ('G9711', 'G9712')")
+                              End Sub
+        borra()
+        OdbConnection.iDecimalesUnidades = 2   ' de la configuración (FrmGen08)
+        Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "gastos_importar_test.xlsx")
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmCos13
+                            frm.sTipoGasto = "GIF"
+                            frm.Show()
+                            frm.ToolStripButton1.PerformClick()
+                            Assert.True(frm.pnlExporta.Visible)
+                            Using libro As New ClosedXML.Excel.XLWorkbook()
+                                Dim hoja = libro.Worksheets.Add("Hoja1")
+                                For Each fila In {({8, "Código", "Descripción", "Cuenta Cargo", "Cuenta abono", "Monto real", "Monto presup.", "Diferencia", "Tipo", "Año", "Mes", "Carac."}),
+                                                     ({10, "G9711", "LUZ IMPORTADA", "5201", "2201", 1500.5, 1400.25, -100.25, "GIF", CInt(frm.txtAnio.Text), frm.txtMes.Text, "Fijo"}),
+                                                     ({11, "G9712", "AGUA IMPORTADA", "5202", "2202", 800, 750.75, -49.25, "GIF", CInt(frm.txtAnio.Text), frm.txtMes.Text, "Variable"})}
+                                    For c As Integer = 1 To 11
+                                        hoja.Cell(CInt(fila(0)), c).Value = ClosedXML.Excel.XLCellValue.FromObject(fila(c))
+                                    Next
+                                Next
+                                libro.SaveAs(archivo)
+                            End Using
+                            frm.rdbAmbos.Checked = True
+                            Using EligeArchivo(frm.OpenFileDialog1, archivo)
+                                frm.btnAcetDupEst.PerformClick()
+                            End Using
+                            Assert.False(frm.pnlExporta.Visible)
+                            frm.ToolStripButton1.PerformClick()
+                            frm.btnCancelDup.PerformClick()
+                            Assert.True(Not frm.pnlExporta.Visible AndAlso frm.tstMenu.Enabled)
+                        End Using
+                    End Sub)
+        Assert.Equal({"La importación de los datos a concluido con éxito"}, avisos)
+        Dim dt As DataTable = Sql("SELECT g.codgtoext, g.tipo, m.monto, m.monto1 FROM tblgextras g INNER JOIN tblmonext m ON m.idgtoext = g.idgtoext WHERE g.codgtoext IN ('G9711', 'G9712') ORDER BY g.codgtoext")
+        Assert.Equal({"G9711 F 1500.5 1400.25", "G9712 V 800 750.75"}, dt.AsEnumerable().Select(Function(r) String.Join(" ", r(0).ToString.Trim, r(1).ToString.Trim, CDec(r(2)).ToString("0.##", Globalization.CultureInfo.InvariantCulture), CDec(r(3)).ToString("0.##", Globalization.CultureInfo.InvariantCulture))).ToArray())
+        borra()
+    End Sub
+
     ' Trabajo: reporte "Prorrateo por orden" (FrmRpCos02), por folio del prorrateo CT 9701,
     ' Aceptar: el grid lleva el renglón prorrateado y el subtotal (cantidad × (nuevo − anterior)).
     <Fact>

@@ -194,7 +194,7 @@ Partial Public Class FrmGen09
         CargaràrdenesProd(dtDatosProduccion, cmbàrdenesProd)
         BuscarXBitacora()
         ' The cmbProcesos handler searches only when this flag is 1.
-        datCargados = 0
+        datCargados = 1
     End Sub
 
     ''' <summary>

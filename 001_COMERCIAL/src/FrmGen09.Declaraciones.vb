@@ -27,7 +27,7 @@ Partial Public Class FrmGen09
 
     Public Sub New()
         InitializeComponent()
-        cmbàrdenesProd = cmbÓrdenesProd
+        cmbÓrdenesProd = cmbàrdenesProd
     End Sub
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.

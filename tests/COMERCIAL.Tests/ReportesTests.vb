@@ -18,6 +18,35 @@ Public Class ReportesTests
     End Sub
 
 
+    ' Trabajo (FrmGen09, Bitácora de Producción): tras Actualizar muestra la orden 9561 del primer
+    ' proceso y lista las órdenes en su combo; elegir en Procesos el P9562 vuelve a buscar y muestra
+    ' la orden 9562.
+    <Fact>
+    Public Sub BitacoraBuscaAlElegirOtroProceso()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9561, 9562)")
+        Sql("DELETE FROM procesos WHERE clave IN ('P9561', 'P9562')")
+        Sql("INSERT INTO procesos (clave, nombre) VALUES ('P9561', 'AAA SOPLADO 9561'), ('P9562', 'AAB PULIDO 9562')")
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, unidad, cantidad, orden, folio, seriedoc, tipodoc, proceso, maquina, molde, finicial, ffinal, tinicial, tfinal, statord, cancel_vir, serie) VALUES " &
+            "('0', 'PT001', 1, 1, '1', 40.5, 9561, 'E01', '', 'OP', 'P9561', 'MAQ9561', 'MOL9561', '01/01/2000', '31/12/2099', 8, 16, 0, 0, '1'), ('0', 'PT001', 1, 1, '1', 12.25, 9562, 'E01', '', 'OP', 'P9562', 'MAQ9562', 'MOL9562', '01/01/2000', '31/12/2099', 8, 16, 0, 0, '1')")
+        Dim ordenes = Function(frm As FrmGen09) String.Join(",", CType(frm.dgvReporteProd.DataSource, DataTable).AsEnumerable().Select(Function(r) CStr(r("orden_prod"))))
+        Dim avisos As New List(Of String)
+        EnCulturaMx(Sub()
+                        Using t As Timer = CierraAvisos(avisos), frm As New FrmGen09
+                            frm.Show()   ' su Load se detiene en un valor cifrado (con su aviso); Actualizar carga
+                            frm.tstActualizar.PerformClick()
+                            Espera(Function() TypeOf frm.dgvReporteProd.DataSource Is DataTable AndAlso ordenes(frm) <> "")
+                            Assert.Equal("9561E01->OP", ordenes(frm))
+                            Assert.Contains("9562E01->OP", CType(frm.cmbàrdenesProd.DataSource, BindingSource).Cast(Of Object).Select(Function(o) frm.cmbàrdenesProd.GetItemText(o)))
+                            frm.cmbProcesos.SelectedValue = "P9562"
+                            Espera(Function() ordenes(frm) = "9562E01->OP")
+                            Assert.Equal("9562E01->OP", ordenes(frm))
+                        End Using
+                    End Sub)
+        Sql("DELETE FROM planea_produccion WHERE orden IN (9561, 9562)")
+        Sql("DELETE FROM procesos WHERE clave IN ('P9561', 'P9562')")
+    End Sub
+
     ' Trabajo: Etiquetas de un renglón del pedido (FrmVts08 pasa código y cantidad), Imprimir: la
     ' etiqueta sale en libro y PDF bajo C:\ReportesProduccion (aquí, relativo a la carpeta actual).
     <Fact>

@@ -456,6 +456,43 @@ Public Class PlaneacionTests
     End Sub
 
 
+    ' Con las fórmulas activas (configuración 77), elegir un producto cuyo subensamble (comp_mt 2) tiene su
+    ' propia estructura reúne también la fórmula del componente de ese subensamble.
+    <Fact>
+    Public Sub OrdenDeProduccionReuneLaFormulaDelSubensamble()
+        AbreEmpresaDemo()
+        Dim agregado As Boolean = Sql("SELECT ident FROM tblconfiguraciontk WHERE ident=77 AND ctipodoc=102").Rows.Count = 0
+        If agregado Then Sql("INSERT INTO tblconfiguraciontk (ident,valor,descrip,validar,ctipodoc) VALUES (77,0,'Formulas',0,102)")
+        Dim validar As Object = Sql("SELECT validar FROM tblconfiguraciontk WHERE ident=77 AND ctipodoc=102")(0)(0)
+        Dim borra = Sub()
+                        Sql("DELETE FROM estruc_producto WHERE idprodu01 IN (9711, 9712) OR padre='E-SB9712'")
+                        Sql("DELETE FROM admProductos WHERE CIDPRODUCTO IN (9711, 9712)")
+                    End Sub
+        borra()
+        Sql("UPDATE tblconfiguraciontk SET validar=1 WHERE ident=77 AND ctipodoc=102")
+        Sql("INSERT INTO admProductos (CIDPRODUCTO, CCODIGOPRODUCTO, CNOMBREPRODUCTO, CTIPOPRODUCTO, CSTATUSPRODUCTO, CIDUNIDADBASE) VALUES (9711, 'AR9711', 'ARMADO 9711', 1, 1, 1), (9712, 'SB9712', 'SUBENSAMBLE 9712', 1, 1, 1)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, comp_mt) VALUES ('0', 'E-AR9711', 'AR9711', 9711, 1), ('E-AR9711', 'E-AR9711-1', 'SB9712', 9712, 2), ('0', 'E-SB9712', 'SB9712', 9712, 1)")
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, comp_mt, formula) VALUES ('E-SB9712', 'E-SB9712-1', 'MP001', 2, 3, 'LARGO:[A=2.5]*2')")
+        Dim avisos As New List(Of String)
+        Try
+            EnCulturaMx(Sub()
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmPln06
+                frm.Show()
+                Dim grid As DataGridView = CType(Campo(frm, "DgvPedidos"), DataGridView)
+                grid.CurrentCell = grid(0, grid.Rows.Add())
+                grid(0, grid.CurrentRow.Index).Value = "AR9711"
+                Llama(frm, "desplegarFormula")
+                Assert.Contains("MP001!MATERIA PRIMA UNO!3!LARGO:[A=2.5]*2!E-SB9712-1", CType(Campo(frm, "lstFormulas"), List(Of String)))
+            End Using
+                        End Sub)
+            Assert.Empty(avisos)
+        Finally
+            borra()
+            If agregado Then Sql("DELETE FROM tblconfiguraciontk WHERE ident=77 AND ctipodoc=102") Else Sql("UPDATE tblconfiguraciontk SET validar=@p0 WHERE ident=77 AND ctipodoc=102", validar)
+        End Try
+    End Sub
+
+
     ' Eliminar la orden de producción 9560 de la serie B borra las características de sus renglones y
     ' deja las de la orden del mismo folio sin serie.
     <Fact>

@@ -304,7 +304,8 @@ Public Class CostosTests
         Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9704'")
     End Sub
 
-    ' Como el usuario en el diálogo de abrir de Mono: teclea la ruta del archivo y pulsa Abrir.
+    ' Como el usuario en el diálogo de abrir de Mono: teclea la carpeta del archivo y pulsa Abrir (la última
+    ' carpeta del diálogo, guardada en ~/.mono, puede ya no existir), luego la ruta del archivo y Abrir.
     Private Shared Function EligeArchivo(dialogo As FileDialog, archivo As String) As Timer
         Dim campo = Function(nombre As String) GetType(FileDialog).GetField(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialogo)
         Dim t As New Timer With {.Interval = 200}
@@ -312,8 +313,10 @@ Public Class CostosTests
                                Dim forma As Form = CType(campo("form"), Form)
                                If forma Is Nothing OrElse Not forma.Visible Then Exit Sub
                                t.Stop()
-                               CType(campo("fileNameComboBox"), ComboBox).Text = archivo
-                               CType(campo("openSaveButton"), Button).PerformClick()
+                               For Each ruta As String In {IO.Path.GetDirectoryName(archivo), archivo}
+                                   CType(campo("fileNameComboBox"), ComboBox).Text = ruta
+                                   CType(campo("openSaveButton"), Button).PerformClick()
+                               Next
                            End Sub
         t.Start()
         Return t

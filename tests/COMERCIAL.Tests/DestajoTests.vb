@@ -77,7 +77,8 @@ Public Class DestajoTests
         Dim avisos As New List(Of String)
         Try
             frm.Show()
-            ' El diálogo Abrir de Mono (CommonDialog+DialogForm): el nombre del libro y Abrir.
+            ' El diálogo Abrir de Mono (CommonDialog+DialogForm): la carpeta del libro y Abrir (la última carpeta
+            ' del diálogo, guardada en ~/.mono, puede ya no existir), luego el nombre del libro y Abrir.
             Using abre As New Timer With {.Interval = 200}, c As Timer = CierraAvisos(avisos)
                 AddHandler abre.Tick, Sub()
                                           Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "DialogForm")
@@ -85,8 +86,10 @@ Public Class DestajoTests
                                           abre.Stop()
                                           Dim dialogo As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
                                           Dim campoDe = Function(nombre As String) GetType(FileDialog).GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
-                                          CType(campoDe("fileNameComboBox"), ComboBox).Text = archivo
-                                          CType(campoDe("openSaveButton"), Button).PerformClick()
+                                          For Each ruta As String In {IO.Path.GetDirectoryName(archivo), archivo}
+                                              CType(campoDe("fileNameComboBox"), ComboBox).Text = ruta
+                                              CType(campoDe("openSaveButton"), Button).PerformClick()
+                                          Next
                                       End Sub
                 abre.Start()
                 Llama(frm, "tsbImport_Click", frm, EventArgs.Empty)

@@ -110,6 +110,26 @@ Module Comun
         Return t
     End Function
 
+    ' Como el usuario en el diálogo Abrir de Mono (CommonDialog+DialogForm): teclea la carpeta del archivo y
+    ' pulsa Abrir (la última carpeta del diálogo, guardada en ~/.mono, puede ya no existir), luego la ruta
+    ' del archivo y Abrir.
+    Function EligeArchivo(archivo As String) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible)
+                               If f Is Nothing Then Exit Sub
+                               t.Stop()
+                               Dim dialogo As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                               Dim campo = Function(nombre As String) GetType(FileDialog).GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
+                               For Each ruta As String In {IO.Path.GetDirectoryName(archivo), archivo}
+                                   CType(campo("fileNameComboBox"), ComboBox).Text = ruta
+                                   CType(campo("openSaveButton"), Button).PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
     ' Corre una prueba con la cultura del programa (fechas dd/MM/yyyy).
     Sub EnCulturaMx(prueba As Action)
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture

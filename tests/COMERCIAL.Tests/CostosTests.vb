@@ -304,24 +304,6 @@ Public Class CostosTests
         Sql("DELETE FROM tblgextras WHERE codgtoext = 'G9704'")
     End Sub
 
-    ' Como el usuario en el diálogo de abrir de Mono: teclea la carpeta del archivo y pulsa Abrir (la última
-    ' carpeta del diálogo, guardada en ~/.mono, puede ya no existir), luego la ruta del archivo y Abrir.
-    Private Shared Function EligeArchivo(dialogo As FileDialog, archivo As String) As Timer
-        Dim campo = Function(nombre As String) GetType(FileDialog).GetField(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialogo)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim forma As Form = CType(campo("form"), Form)
-                               If forma Is Nothing OrElse Not forma.Visible Then Exit Sub
-                               t.Stop()
-                               For Each ruta As String In {IO.Path.GetDirectoryName(archivo), archivo}
-                                   CType(campo("fileNameComboBox"), ComboBox).Text = ruta
-                                   CType(campo("openSaveButton"), Button).PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
     ' Trabajo (FrmCos13): Importar muestra su panel con el mes y el año elegidos; Aceptar con una hoja
     ' válida (encabezados en el renglón 8, gastos G9711 y G9712 desde el 10), Ambos, da de alta los dos
     ' gastos con sus montos del mes. Cancelar cierra el panel y devuelve la barra.
@@ -354,7 +336,7 @@ Public Class CostosTests
                                 libro.SaveAs(archivo)
                             End Using
                             frm.rdbAmbos.Checked = True
-                            Using EligeArchivo(frm.OpenFileDialog1, archivo)
+                            Using EligeArchivo(archivo)
                                 frm.btnAcetDupEst.PerformClick()
                             End Using
                             Assert.False(frm.pnlExporta.Visible)

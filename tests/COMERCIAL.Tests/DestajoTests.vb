@@ -77,21 +77,7 @@ Public Class DestajoTests
         Dim avisos As New List(Of String)
         Try
             frm.Show()
-            ' El diálogo Abrir de Mono (CommonDialog+DialogForm): la carpeta del libro y Abrir (la última carpeta
-            ' del diálogo, guardada en ~/.mono, puede ya no existir), luego el nombre del libro y Abrir.
-            Using abre As New Timer With {.Interval = 200}, c As Timer = CierraAvisos(avisos)
-                AddHandler abre.Tick, Sub()
-                                          Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "DialogForm")
-                                          If f Is Nothing Then Exit Sub
-                                          abre.Stop()
-                                          Dim dialogo As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
-                                          Dim campoDe = Function(nombre As String) GetType(FileDialog).GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
-                                          For Each ruta As String In {IO.Path.GetDirectoryName(archivo), archivo}
-                                              CType(campoDe("fileNameComboBox"), ComboBox).Text = ruta
-                                              CType(campoDe("openSaveButton"), Button).PerformClick()
-                                          Next
-                                      End Sub
-                abre.Start()
+            Using abre As Timer = EligeArchivo(archivo), c As Timer = CierraAvisos(avisos)
                 Llama(frm, "tsbImport_Click", frm, EventArgs.Empty)
             End Using
             Dim dt As DataTable = Sql("SELECT codactiv, nomactiv, costactiv, tipo_act FROM tblactividades WHERE codactiv IN ('ACT922', 'ACT923') ORDER BY codactiv")

@@ -582,6 +582,39 @@ Public Class ReportesTests
         End Try
     End Sub
 
+    ' Trabajo: Insumos faltantes (FrmRpCos01) por fechas, marzo de 2034, con la orden OP 9590 cuyo
+    ' componente MP001 va en la serie 2 (planeaseries, 4.5 con 1.5 de salida): el reporte da su
+    ' renglón (antes la consulta de la serie no traía salida_act y nombraba orden y cabreviatura sin
+    ' su tabla: el reporte paraba en un aviso).
+    <Fact>
+    Public Sub InsumosFaltantesListaElComponenteDeUnaSerie()
+        AbreEmpresaDemo()
+        BorraFaltantes()
+        Sql("INSERT INTO procesos (clave, nombre) VALUES ('P9590', 'PROCESO 9590')")
+        Sql("INSERT INTO transacciodocto (concep, folio, serie, fecha, tipomov) VALUES ('OP', 9590, '', '10/03/2034', 'OP')")
+        Sql("INSERT INTO planea_produccion (orden, folio, tipodoc, seriedoc, padre, codigo, idprodu01, seccion, serie, proceso, cantidad, reservado, bactiva) VALUES " &
+            "(9590, '', 'OP', '', '0', 'O9590', 1, 1, '1', 'P9590', 3, 0, 1), (9590, '', 'OP', '', 'O9590', 'MP001', 2, 2, '2', 'P9590', 4.5, 0, 1)")
+        Sql("INSERT INTO planeaseries (identpp, idprodu01, seccion, padre, codigo, cantidad, salida_act) SELECT ident, 2, 3, '2', 'MP001', 4.5, 1.5 FROM planea_produccion WHERE orden=9590 AND seccion=2")
+        Try
+            Dim frm As FrmRpCos01 = EntregasSinDiseno()
+            frm.lblTitulo.Text = "Insumos faltantes"
+            frm.rdbFecha = New RadioButton With {.Checked = True}
+            frm.dtpFechaI.Value = New Date(2034, 3, 1)
+            frm.dtpFechaF.Value = New Date(2034, 3, 31)
+            Assert.Equal({"9590->OP"}, OrdenesDelReporte(frm))
+            Assert.Equal("MP001", CStr(frm.dgvReporte.Item(3, 0).Value).Trim)
+        Finally
+            BorraFaltantes()
+        End Try
+    End Sub
+
+    Private Shared Sub BorraFaltantes()
+        Sql("DELETE FROM planeaseries WHERE identpp IN (SELECT ident FROM planea_produccion WHERE orden=9590 AND tipodoc='OP')")
+        Sql("DELETE FROM planea_produccion WHERE orden=9590 AND tipodoc='OP'")
+        Sql("DELETE FROM transacciodocto WHERE concep='OP' AND folio=9590")
+        Sql("DELETE FROM procesos WHERE clave='P9590'")
+    End Sub
+
     ' FrmRpCos01 sin diseño con lo que Aceptar lee para el reporte de entregas (sin modo elegido).
     Private Shared Function EntregasSinDiseno() As FrmRpCos01
         Dim frm As FrmRpCos01 = SinDiseno(Of FrmRpCos01)()

@@ -57,8 +57,8 @@ Partial Public Class FrmRpCos01
                     xcosto = 0
                     If dtReporte(y1)("tipo") = "SP" Then
 
-                        clave = iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "where idgtoext=" & dtReporte(y1)("tbgextid"), "S").Trim
-                        producto = iCLSdevuelveDts.DevuelveValor("nomgtoext", "tblgextras", "where idgtoext=" & dtReporte(y1)("tbgextid"), "S").Trim
+                        clave = iCLSdevuelveDts.DevuelveValor("codgtoext", "tblgextras", "where idgtoext=" & dtReporte(y1)("idprodu01"), "S").Trim
+                        producto = iCLSdevuelveDts.DevuelveValor("nomgtoext", "tblgextras", "where idgtoext=" & dtReporte(y1)("idprodu01"), "S").Trim
                     ElseIf dtReporte(y1)("tipo") = "MP" Then
                         clave = "0999"
                         producto = "Materia Prima"

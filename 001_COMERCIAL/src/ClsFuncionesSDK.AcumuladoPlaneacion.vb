@@ -30,7 +30,7 @@ Partial Public Class ClsFuncionesSDK
                         existenciActual = CDbl(AcumuladoLotes) - CDbl(dgvMovimientos.Item(3, i).Value)
                     End If
                     If sTipoSistema = "AdminPAQ" Then
-                        iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada=" & fecha.ToString("{^yyyy/MM/dd}") & " WHERE Cidprodu01=" & dgvMovimientos.Item(4, i).Value & " and Lote='" & dgvMovimientos.Item(2, i).Value & "'")
+                        iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada=" & fecha.ToString("{^yyyy/MM/dd}") & " WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(4, i).Value & "'")
                     Else
                         iClsManttoTablas.operacion("UPDATE acumuladolotestk SET Cunidades=" & existenciActual & ",Ufentrada='" & fecha.ToString("yyyyMMdd") & "' WHERE Cidprodu01=" & dgvMovimientos.Item(5, i).Value & " and Lote='" & dgvMovimientos.Item(4, i).Value & "'")
                     End If
@@ -55,7 +55,7 @@ Partial Public Class ClsFuncionesSDK
                             TipoMov = 2000
                         End If
                         If sTipoSistema = "AdminPAQ" Then
-                            iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) value (" & dgvMovimientos.Item(3, i).Value & "," & CDbl(dgvMovimientos.Item(7, i).Value) & ",'" & dgvMovimientos.Item(2, i).Value & "'," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & TipoMov & ",0,0,0)")
+                            iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) values (" & dgvMovimientos.Item(5, i).Value & "," & CDbl(dgvMovimientos.Item(3, i).Value) & ",'" & dgvMovimientos.Item(4, i).Value & "'," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & fecha.ToString("{^yyyy/MM/dd}") & "," & TipoMov & ",0,0,0)")
                         Else
                             iClsManttoTablas.operacion("INSERT INTO acumuladolotestk (Cidprodu01,Cunidades,lote,Fechae,Ufentrada,Ufsalida,Disponible,Existencia,Cidalmacen,excedente) values (" & dgvMovimientos.Item(5, i).Value & "," & CDbl(dgvMovimientos.Item(3, i).Value) & ",'" & dgvMovimientos.Item(4, i).Value & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "','" & fecha.ToString("yyyyMMdd") & "'," & TipoMov & ",0," & dgvMovimientos.Item(6, i).Value & ",0)")
                         End If
@@ -81,7 +81,7 @@ Partial Public Class ClsFuncionesSDK
                     iClsManttoTablas.operacion("UPDATE planea_produccion SET Salida_act =" & ActualAncAR1 & " WHERE Ident =" & dgvMovimientos.Item(8, i).Value)
                     Dim EntradaActual As Double = iclsDevuelveDts.DevuelveValor("Ent_prod", "planea_produccion", "WHERE Ident =" & dgvMovimientos.Item(19, i).Value, "I")
                     If EntradaActual > 0 Then
-                        iClsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & EntradaActual - CDbl(dgvMovimientos.Item(17, i).Value) & " WHERE Ident =" & dgvMovimientos.Item(9, i).Value)
+                        iClsManttoTablas.operacion("UPDATE planea_produccion SET Ent_prod =" & EntradaActual - CDbl(dgvMovimientos.Item(17, i).Value) & " WHERE Ident =" & dgvMovimientos.Item(19, i).Value)
                     End If
 
                 End If

@@ -61,15 +61,15 @@ Partial Public Class FrmRptDsj03
                 End If
             Else
                 If CheckBox1.Checked = False And CheckBox2.Checked = True Then
-                    If OdbConnection.sTipo = "AdminPAQ" Then
-                        sWhere = "where between (CA.fechatra(CA.fechatra,{^" & Q1.ToString("yyyy/MM/dd") & "' and '" & Q2.ToString("yyyy/MM/dd") & "' and CA.cancela=.F. and OP.IDPROCES between " & iIdProc1 & " and " & iIdProc2 & "and TD.concep='OP'"
+                    If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                        sWhere = "where between(CA.fechatra,{^" & Q1.ToString("yyyy/MM/dd") & "},{^" & Q2.ToString("yyyy/MM/dd") & "}) and CA.cancela=.F. and OP.IDPROCES between " & iIdProc1 & " and " & iIdProc2 & " and TD.concep='OP'"
                     Else
                         sWhere = "where CA.fechatra between '" & Q1.ToString("yyyy/MM/dd") & "' and '" & Q2.ToString("yyyy/MM/dd") & "' and CA.cancela=0 and OP.IDPROCES between " & iIdProc1 & " and " & iIdProc2
                     End If
                 Else
                     If CheckBox1.Checked = True And CheckBox2.Checked = True Then
                         If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                            sWhere = "where CA.idoperador>=" & iIdOper1 & " and CA.idoperador<=" & iIdOper2 & " and between(CA.fechatra({^" & Q1.ToString("yyyy/MM/dd") & "},{^" & Q2.ToString("yyyy/MM/dd") & "} and CA.cancela=.F. and OP.IDPROCES between " & iIdProc1 & " and " & iIdProc2 & "and TD.concep='OP'"
+                            sWhere = "where CA.idoperador>=" & iIdOper1 & " and CA.idoperador<=" & iIdOper2 & " and between(CA.fechatra,{^" & Q1.ToString("yyyy/MM/dd") & "},{^" & Q2.ToString("yyyy/MM/dd") & "}) and CA.cancela=.F. and OP.IDPROCES between " & iIdProc1 & " and " & iIdProc2 & " and TD.concep='OP'"
                         Else
                             sWhere = "where CA.idoperador>=" & iIdOper1 & " and CA.idoperador<=" & iIdOper2 & " and CA.fechatra between '" & Q1.ToString("yyyy/MM/dd") & "' and '" & Q2.ToString("yyyy/MM/dd") & "' and CA.cancela=0 and id_pross between " & iIdProc1 & " and " & iIdProc2
                         End If

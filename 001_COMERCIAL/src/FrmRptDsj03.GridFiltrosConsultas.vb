@@ -261,9 +261,9 @@ Partial Public Class FrmRptDsj03
         DATT = devuelveDts(campos, tabla, condicion).Tables(0)
         If DATT.Rows.Count > 0 Then
             ' In this branch a present first cell is returned trimmed as it is, so an empty cell
-            ' yields an empty string and not a default.
+            ' yields an empty string and not a default, except with "I", where it gives "0".
             If OdbConnection.sTipoSistema = "AdminPAQ" Then
-                Cadena = Trim(DATT.Rows(0).Item(0).ToString())
+                Cadena = IIf(DATT.Rows(0).Item(0).ToString() = "" And opcion = "I", "0", Trim(DATT.Rows(0).Item(0).ToString()))
             Else
                 If DATT.Rows(0).Item(0).ToString() = "" Then
                     If opcion = "S" Then

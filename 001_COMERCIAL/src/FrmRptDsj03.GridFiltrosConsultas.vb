@@ -222,6 +222,11 @@ Partial Public Class FrmRptDsj03
     Private Function devuelveDts(campos As String, tabla As String, condicion As String) As DataSet
         Dim DTS As New DataSet
         Try
+            ' AdminPAQ's tables are FoxPro tables, read through the program's OleDb helper; the second
+            ' SQL connection below is for the other systems.
+            If OdbConnection.sTipoSistema = "AdminPAQ" Then
+                Return iCLSdevuelveDts.DevuelveDTS(campos, tabla, condicion)
+            End If
             OdbConnection.SQLConnection2 = getConnectionSQL2
 
             ' The shared connection is opened only if closed and is always closed in Finally, even

@@ -99,11 +99,11 @@ Partial Public Class FrmVts08
         buscarFormula = 0
         Dim cadSplit() As String = scadena.Split(":")
         Dim posFrm As Integer = 0
-        For Each cadena As String In lstFormulas
+        For Each cadena As String In lstFrmDocto
             Dim cadSplitlst() As String = cadena.Split(":")
-            If cadSplit(0) = cadSplitlst(0) And cadSplit(2) = cadSplit(4) And cadSplit(8) = cadSplit(10) Then
+            If cadSplit(0) = cadSplitlst(0) And cadSplit(3) = cadSplitlst(3) And cadSplit(5) = cadSplitlst(5) Then
                 buscarFormula = 1
-                If cadSplit(6) <> cadSplitlst(6) Then
+                If cadSplit(1) <> cadSplitlst(1) Then
                     buscarFormula = -1
                 End If
                 iPosicion = posFrm

@@ -960,4 +960,34 @@ Public Class VentasTests
             Sql("DELETE FROM admProductos WHERE CIDPRODUCTO=@p0", 9436)
         End Try
     End Sub
+
+    ' Pedidos (FrmVts08, instancia sin diseño), Aceptar del panel de fórmulas de la partida 1 con la fórmula
+    ' de su componente en la lista (como la deja desplegarFormula): la primera vez la agrega a las del
+    ' documento; aceptada de nuevo tras cambiar la fórmula, la misma partida y componente queda una sola vez,
+    ' con el nuevo resultado.
+    <Fact>
+    Public Sub FormulaAceptadaDosVecesQuedaUnaVezConElUltimoResultado()
+        AbreEmpresaDemo()
+        Sql("DELETE FROM tblFormulas WHERE idnomform='F9438'")
+        Sql("INSERT INTO tblFormulas (idnomform, formula) VALUES ('F9438', '2.5*4')")
+        Dim id As String = Sql("SELECT idformula FROM tblFormulas WHERE idnomform='F9438'").Rows(0)(0).ToString
+        Sql("INSERT INTO estruc_producto (padre, codigo, producto, idprodu01, comp_mt, formula) VALUES ('E9438', 'E9438-1', 'MP001', 2, 3, @p0)", id & ":2.5*4")
+        Try
+            Dim frm As FrmVts08 = Vts08SinDiseno("bgwLlenar", "pnlOpciones", "pnlMsg", "grbDetalle", "pnlTotales", "pnlFormulas", "grbEncabezado", "ToolStrip1")
+            Asigna(frm, "lstFormulas", New List(Of String) From {"MP001!MATERIA PRIMA UNO!3!" & id & ":2.5*4!E9438-1"})
+            Asigna(frm, "lstFrmDocto", New List(Of String))
+            frm.DgvPedidos = New DataGridView With {.AllowUserToAddRows = False, .ColumnCount = 1, .BindingContext = New BindingContext}
+            frm.DgvPedidos.Rows.Add("PT001")
+            frm.DgvPedidos.CurrentCell = frm.DgvPedidos.Item(0, 0)
+            frm.dgvValorFormula = New DataGridView With {.AllowUserToAddRows = False, .ColumnCount = 4}
+            frm.dgvValorFormula.Rows.Add("", "", "MP001", "E9438-1")
+            Llama(frm, "TsbAceptaForm_Click", frm, EventArgs.Empty)
+            Sql("UPDATE tblFormulas SET formula='3*4' WHERE idnomform='F9438'")
+            Llama(frm, "TsbAceptaForm_Click", frm, EventArgs.Empty)
+            Assert.Equal({id & ":3*4:2:1:12:E9438-1"}, CType(Campo(frm, "lstFrmDocto"), List(Of String)).ToArray())
+        Finally
+            Sql("DELETE FROM estruc_producto WHERE padre='E9438'")
+            Sql("DELETE FROM tblFormulas WHERE idnomform='F9438'")
+        End Try
+    End Sub
 End Class

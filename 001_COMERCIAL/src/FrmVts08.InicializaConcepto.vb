@@ -118,7 +118,7 @@ Partial Public Class FrmVts08
                 ultimaCol = Cneto.Index
             ElseIf dtbParam(0)(4) = 28 Then
                 Cneto.Visible = True
-                Cneto.Visible = False
+                Cneto.ReadOnly = False
                 ultimaCol = Cneto.Index
             End If
             '***********************************************************************

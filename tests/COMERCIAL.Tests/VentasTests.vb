@@ -782,7 +782,7 @@ Public Class VentasTests
     ' Pedidos (FrmVts08; no se arma en Mono: instancia sin diseño con sus columnas, ocultas y editables
     ' como las deja el diseño): un concepto que pide editables (4) el precio, el comisionista, los textos 1
     ' y 3, la fecha extra y el importe 2, y de sólo lectura el neto (5) y la referencia (3), deja así esas
-    ' columnas del renglón.
+    ' columnas del renglón; con el neto en 28, el neto queda visible y editable.
     <Fact>
     Public Sub PedidoMuestraLasColumnasComoLasPideSuConcepto()
         AbreEmpresaDemo()
@@ -805,6 +805,9 @@ Public Class VentasTests
             For Each nombre As String In {"Cneto", "CReferencia"}
                 Assert.True(columnas(nombre).Visible AndAlso columnas(nombre).ReadOnly, nombre & " no quedó visible y de sólo lectura")
             Next
+            Sql("UPDATE admConceptos SET CUSANETO = 28 WHERE CIDCONCEPTODOCUMENTO = 9581")
+            Llama(frm, "inicializaConcepto")
+            Assert.True(columnas("Cneto").Visible AndAlso Not columnas("Cneto").ReadOnly, "Cneto (28) no quedó visible y editable")
         Finally
             Sql("DELETE FROM admConceptos WHERE CIDCONCEPTODOCUMENTO = 9581")
         End Try

@@ -158,13 +158,13 @@ Partial Public Class FrmVts08
             ' AdminPAQ uses the adm table and column names.
             Dim dtLista As DataTable = IClsDevuelveDts.DevuelveDTS("(select CA1." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CVALORCA01", "CVALORCARACTERISTICA") &
                                                                    " from " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10022", "admCaracteristicasValores") &
-                                                                   " CA1 where ECP.idcaract01=CA1." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CVALORCA01", "CIDVALORCARACTERISTICA") & ")," &
+                                                                   " CA1 where ECP.idcaract01=CA1." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDVALOR01", "CIDVALORCARACTERISTICA") & ")," &
                                                                    "(select CA2." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CVALORCA01", "CVALORCARACTERISTICA") &
                                                                    " from " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10022", "admCaracteristicasValores") &
-                                                                   " CA2 where ECP.idcaract02=CA2." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CVALORCA01", "CIDVALORCARACTERISTICA") & ")," &
+                                                                   " CA2 where ECP.idcaract02=CA2." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDVALOR01", "CIDVALORCARACTERISTICA") & ")," &
                                                                    "(select CA3." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CVALORCA01", "CVALORCARACTERISTICA") &
                                                                    " from " & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "MGW10022", "admCaracteristicasValores") &
-                                                                   " CA3 where ECP.idcaract03=CA3." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CVALORCA01", "CIDVALORCARACTERISTICA") & "),ECP.cantidad",
+                                                                   " CA3 where ECP.idcaract03=CA3." & IIf(OdbConnection.sTipoSistema = "AdminPAQ", "CIDVALOR01", "CIDVALORCARACTERISTICA") & "),ECP.cantidad",
                                                                    "tblEstrucCaracteristicas ECP",
                                                                    "where ECP.idprodu01=" & iIdProdu & " and idcodpad='" & Replace(sCodPad, "'", "''") & "' and tipo='P'").Tables(0)
             ' The product code is looked up once and written at the start of every entry built

@@ -157,7 +157,7 @@ Partial Public Class FrmRptIng22
                     If txtLoteComIni.Text <> "" And txtLoteComFin.Text <> "" Then
                         ' Builds the commercial-lot IN list the same way as the production-lot
                         ' list above, including the same empty-result behavior.
-                        dtcom = iCLSdevuelveDts.DevuelveDTS("lotecom as codigo, max(Id) as ident", "tblMovExt", "where lotecom is not null AND id between " + CStr(CLng(Val(txtLoteProdIniId.Text.Trim))) + " AND " + CStr(CLng(Val(txtLoteProdFinId.Text.Trim))) + " group by lotecom order by lotecom asc", 0).Tables(0)
+                        dtcom = iCLSdevuelveDts.DevuelveDTS("lotecom as codigo, max(Id) as ident", "tblMovExt", "where lotecom is not null AND id between " + CStr(CLng(Val(txtLoteComIniId.Text.Trim))) + " AND " + CStr(CLng(Val(txtLoteComFinId.Text.Trim))) + " group by lotecom order by lotecom asc", 0).Tables(0)
                         For i As Integer = 0 To dtcom.Rows.Count - 1
                             LoteComInclu = LoteComInclu + "'" + dtcom(i).Item("codigo").ToString.Trim.Replace("'", "''") + "',"
                         Next

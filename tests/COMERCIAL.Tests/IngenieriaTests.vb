@@ -883,6 +883,42 @@ Public Class IngenieriaTests
         End Using
     End Sub
 
+    ' Trabajo: Kárdex Global (FrmRptIng22) por rango de lotes comerciales, con la orden 9670A (lote C9670)
+    ' y la 9688A (lote C9688): el rango C9688 a C9688 lista solo la 9688A (antes el rango se leía de los
+    ' Id de los lotes productivos, así que salían las dos).
+    <Fact>
+    Public Sub KardexGlobalPorLoteComercialListaSoloSuOrden()
+        AbreEmpresaDemo()
+        SiembraOrden9670()
+        Sql("INSERT INTO planea_produccion (padre, codigo, idprodu01, seccion, orden, folio, tipodoc, seriedoc, cnombrep01, cantidad, producir, proceso, grupo, subgrupo) VALUES ('0', 'O9688', 9670, 1, 9688, 'A', 'OP', '', 'PRODUCTO KARDEX', 4.5, 4.5, 'P97', 0, 0), ('O9688', 'MP9671', 9671, 3, 9688, 'A', 'OP', '', 'MATERIA KARDEX', 9.25, 0, 'P97', 0, 0)")
+        Sql("INSERT INTO admMovimientos (CIDMOVIMIENTO, CIDDOCUMENTO, CIDPRODUCTO, CIDALMACEN, CUNIDADES, CNETO, CCOSTOCAPTURADO, CTEXTOEXTRA1, CFECHA) VALUES (9688, 0, 9671, 1, 9.25, 27.75, 3, '9688A->OP', @p0)", New Date(2026, 3, 6))
+        Sql("INSERT INTO tblMovExt (ciddocumen, cidmovimie, loteop, loteprod, lotecom) VALUES (0, 9688, '', 'L9688', 'C9688')")
+        Dim avisos As New List(Of String)
+        Dim folios As New List(Of String)
+        Try
+            Using t As Timer = CierraAvisos(avisos), frm As New FrmRptIng22
+                frm.Show()
+                CType(Campo(frm, "chkLoteCom"), CheckBox).Checked = True
+                For Each boton In {"btnLoteComIni_Click", "btnLoteComFin_Click"}
+                    Using EligeEnBusqueda("C9688", avisos)
+                        Llama(frm, boton, frm, EventArgs.Empty)
+                    End Using
+                Next
+                Llama(frm, "tsbAceptarMovEnl_Click", frm, EventArgs.Empty)
+                folios.AddRange(CType(Campo(frm, "dgvReporte"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(4).Value)))
+                frm.Hide()
+            End Using
+        Finally
+            BorraOrden9670()
+            Sql("DELETE FROM planea_produccion WHERE orden = 9688")
+            Sql("DELETE FROM admMovimientos WHERE CIDMOVIMIENTO = 9688")
+            Sql("DELETE FROM tblMovExt WHERE cidmovimie = 9688")
+            BorraSiembra()
+        End Try
+        Assert.Empty(avisos)
+        Assert.Equal({"9688A->OP"}, folios.Distinct())
+    End Sub
+
     ' Orden terminada (seguimiento en estado 9672+) de un producto, con una materia debajo.
     Private Shared Sub SiembraOrdenTerminada(orden As Integer)
         SiembraProducto(orden, "PT" & orden, "PRODUCTO SEGUIDO")

@@ -18,7 +18,7 @@ Public Class ClsAEM
     Dim ODBConnection As OleDbConnection
     ''' <summary>
     ''' One row per menu entry, with columns 0 = idmenu, 1 = nombrem, 2 = edom ("1" when chosen, "0"
-    ''' when not), 3 = image. The move, save and icon lookups only ever scan rows 0 to 7.
+    ''' when not), 3 = image. The move, save and icon lookups scan every row.
     ''' </summary>
     Dim valores(8, 6) As String
     ''' <summary>

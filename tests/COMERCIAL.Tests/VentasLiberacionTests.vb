@@ -160,9 +160,11 @@ Public Class VentasLiberacionTests
             Assert.Equal({"¿Desea autorizar el crédito?"}, avisos.ToArray())
             Assert.NotEqual("Error al enviar el correo eléctronico", info)
             Assert.True(buzon.Recibido)
-            ' el cuerpo (base64) nombra el artículo y las unidades de cada partida, sin renglón vacío al final
+            ' el cuerpo (base64) nombra el artículo y las unidades de cada partida, sin renglón vacío al final;
+            ' las partidas llegan en el orden de la consulta, que no lo fija
             Dim cuerpo As String = Text.Encoding.UTF8.GetString(Convert.FromBase64String(buzon.Texto.Split({vbLf & vbLf}, 2, StringSplitOptions.None)(1).Replace(vbLf, "").TrimEnd("."c)))
-            Assert.EndsWith("PRODUCTO TERMINADO UNO" & Space(18) & "2.50" & vbCr, cuerpo)
+            Assert.Contains("PRODUCTO TERMINADO UNO" & Space(18) & "2.50" & vbCr, cuerpo)
+            Assert.Matches("PRODUCTO TERMINADO UNO {18}\d+\.\d\d\r$", cuerpo)
             Dim seg As DataTable = Sql("SELECT estado, partida FROM seguimiento WHERE cfolio=@p0 ORDER BY partida", 9305)
             Assert.Equal({estadoMateriales & ":1", estadoMateriales & ":2"}, seg.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
         Finally
